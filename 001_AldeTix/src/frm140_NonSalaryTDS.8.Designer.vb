@@ -1,0 +1,49 @@
+Partial Class frm140_NonSalaryTDS
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label78 As Label
+    Friend WithEvents Label77 As Label
+    Friend WithEvents Label76 As Label
+    Friend WithEvents txtDeducteePIN As TextBox
+    Friend WithEvents btnCancelDeductee As Button
+    Friend WithEvents btnSaveDeductee As Button
+    Friend WithEvents cboResStatus As ComboBox
+    Friend WithEvents txtDeducteeBranch As TextBox
+    Friend WithEvents cboDeducteeStatus As ComboBox
+    Friend WithEvents radNo As RadioButton
+    Friend WithEvents radYes As RadioButton
+    Friend WithEvents picMaster As PictureBox
+    Friend WithEvents ContextMenuStripEntry As ContextMenuStrip
+    Friend WithEvents AddNewDeducteeToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents grpAddToMaster As GroupBox
+    Friend WithEvents sprImport As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprImport_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents btnImportExcel As Button
+    Friend WithEvents btnCancelAddToMaster As Button
+    Friend WithEvents btnAddToMaster As Button
+    Friend WithEvents sprMissingDeductee As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprMissingDeductee_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents ImportExcelxlsFileFromCorporateTemplateToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents DownloadCorporateTemplateToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents UpdatePANForSelectedTransactionFromDeducteeMasterToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents UpdatePANForToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ChallanReceivingBankMasterToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents RefreshReceivingBankDropdownListToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ViewBINDetailsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents cboDeducteeCode As ComboBox
+    Friend WithEvents Label86 As Label
+    Friend WithEvents btnViewData As Button
+    Friend WithEvents mskPeriodTo As MaskedTextBox
+    Friend WithEvents mskPeriodFrom As MaskedTextBox
+    Friend WithEvents Label88 As Label
+    Friend WithEvents Label87 As Label
+    Friend WithEvents btnReports As Button
+    Friend WithEvents picViewReturn As PictureBox
+    Friend WithEvents picDSCUtility As PictureBox
+    Friend WithEvents picUploadReturn As PictureBox
+    Friend WithEvents chkDeducteeListWithHiddenDeductee As CheckBox
+    Friend WithEvents btnFillFromAssesseeIndex As Button
+    Friend WithEvents timFVUZip As Timer
+    Friend WithEvents UpdatePANVerificationFlagFromDeducteeMasterForWhichFlagIsNToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents pnlCustomize As Panel
+End Class

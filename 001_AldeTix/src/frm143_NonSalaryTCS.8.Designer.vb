@@ -1,0 +1,52 @@
+Partial Class frm143_NonSalaryTCS
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label77 As System.Windows.Forms.Label
+    Friend WithEvents Label76 As System.Windows.Forms.Label
+    Friend WithEvents txtDeducteePIN As System.Windows.Forms.TextBox
+    Friend WithEvents btnCancelDeductee As System.Windows.Forms.Button
+    Friend WithEvents btnSaveDeductee As System.Windows.Forms.Button
+    Friend WithEvents cboResStatus As System.Windows.Forms.ComboBox
+    Friend WithEvents txtDeducteeBranch As System.Windows.Forms.TextBox
+    Friend WithEvents cboDeducteeStatus As System.Windows.Forms.ComboBox
+    Friend WithEvents radNo As System.Windows.Forms.RadioButton
+    Friend WithEvents radYes As System.Windows.Forms.RadioButton
+    Friend WithEvents picMaster As System.Windows.Forms.PictureBox
+    Friend WithEvents ContextMenuStripEntry As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents AddNewDeducteeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UpdatePANForSelectedTransactionFromDeducteeMasterToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UpdatePANForToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ChallanReceivingBankMasterToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RefreshReceivingBankDropdownListToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VoewBINDetailsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cboDeducteeCode As System.Windows.Forms.ComboBox
+    Friend WithEvents Label86 As System.Windows.Forms.Label
+    Friend WithEvents btnViewData As System.Windows.Forms.Button
+    Friend WithEvents mskPeriodTo As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents mskPeriodFrom As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label88 As System.Windows.Forms.Label
+    Friend WithEvents Label87 As System.Windows.Forms.Label
+    Friend WithEvents btnReports As System.Windows.Forms.Button
+    Friend WithEvents picViewReturn As System.Windows.Forms.PictureBox
+    Friend WithEvents picUploadReturn As System.Windows.Forms.PictureBox
+    Friend WithEvents chkDeducteeListWithHiddenDeductee As System.Windows.Forms.CheckBox
+    Friend WithEvents btnFillFromAssesseeIndex As System.Windows.Forms.Button
+    Friend WithEvents timFVUZip As System.Windows.Forms.Timer
+    Friend WithEvents UpdatePANVerificationFlagFromDeducteeMasterForWhichFlagIsNToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cbobrowser As System.Windows.Forms.ComboBox
+    Friend WithEvents picHelp As System.Windows.Forms.PictureBox
+    Friend WithEvents EPaymentToIncomeTaxPortalToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDownloadChallanFilefromDIT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents pnlFVUError As System.Windows.Forms.Panel
+    Friend WithEvents btnexit As System.Windows.Forms.Button
+    Friend WithEvents btnValidate As System.Windows.Forms.Button
+    Friend WithEvents Label90 As System.Windows.Forms.Label
+    Friend WithEvents sprErrorFile As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprErrorFile_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents picFVUError As System.Windows.Forms.PictureBox
+    Friend WithEvents ContextMenuFVUEr As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents Deleterow As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cboFVUError As System.Windows.Forms.ComboBox
+    Friend WithEvents Label91 As System.Windows.Forms.Label
+    Friend WithEvents ChkMaxMin As System.Windows.Forms.CheckBox
+End Class

@@ -1,0 +1,51 @@
+Partial Class frm144_NonSalaryNonResidence
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents sprEntry As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprEntry_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents Label4 As Label
+    Friend WithEvents cboQuarter As ComboBox
+    Friend WithEvents Label3 As Label
+    Friend WithEvents cboBranch As ComboBox
+    Friend WithEvents Label2 As Label
+    Friend WithEvents lblDeductorName As Label
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents cboReturnType As ComboBox
+    Friend WithEvents Label5 As Label
+    Friend WithEvents Panel3 As Panel
+    Friend WithEvents lblPreviousPeriodAck As Label
+    Friend WithEvents btnF12 As Button
+    Friend WithEvents btnF11 As Button
+    Friend WithEvents btnF10 As Button
+    Friend WithEvents btnF9 As Button
+    Friend WithEvents btnF8 As Button
+    Friend WithEvents btnF7 As Button
+    Friend WithEvents btnF6 As Button
+    Friend WithEvents btnF5 As Button
+    Friend WithEvents btnF4 As Button
+    Friend WithEvents btnF3 As Button
+    Friend WithEvents btnF2 As Button
+    Friend WithEvents btnF1 As Button
+    Friend WithEvents txtPreviousAckNo As TextBox
+    Friend WithEvents lblOriginalReceiptNo As Label
+    Friend WithEvents txtConsolidateHash As TextBox
+    Friend WithEvents txtPreviousReceiptNo As TextBox
+    Friend WithEvents txtOrgReceiptNo As TextBox
+    Friend WithEvents lblConsolidateHash As Label
+    Friend WithEvents lblPreviousReceiptNo As Label
+    Friend WithEvents sprTransDetails As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprTransDetails_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents txtTDSTotal As TextBox
+    Friend WithEvents txtAmtPaidTotal As TextBox
+    Friend WithEvents Label10 As Label
+    Friend WithEvents Label9 As Label
+    Friend WithEvents btnSave As Button
+    Friend WithEvents btnDownloadChallan As Button
+    Friend WithEvents btnImportTextFile As Button
+    Friend WithEvents btnClose As Button
+    Friend WithEvents Panel4 As Panel
+    Friend WithEvents btnVerifyChallan As Button
+    Friend WithEvents txtChallanTotal As TextBox
+    Friend WithEvents Label11 As Label
+End Class

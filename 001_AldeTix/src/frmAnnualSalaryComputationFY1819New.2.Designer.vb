@@ -1,0 +1,50 @@
+Partial Class frmAnnualSalaryComputationFY1819New
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents cboBranch As System.Windows.Forms.ComboBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents lblFY As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents lblDeductorName As System.Windows.Forms.Label
+    Friend WithEvents lblReturnType As System.Windows.Forms.Label
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents sprEntry As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprEntry_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents btnF8 As System.Windows.Forms.Button
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents btnF6 As System.Windows.Forms.Button
+    Friend WithEvents btnF5 As System.Windows.Forms.Button
+    Friend WithEvents btnF7 As System.Windows.Forms.Button
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents chkValidatePAN As System.Windows.Forms.CheckBox
+    Friend WithEvents cboPANFlag As System.Windows.Forms.ComboBox
+    Friend WithEvents Label74 As System.Windows.Forms.Label
+    Friend WithEvents sprTransDetails As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprTransDetails_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents lblUpdationMode As System.Windows.Forms.Label
+    Friend WithEvents cboUpdationMode As System.Windows.Forms.ComboBox
+    Friend WithEvents lblAssesseeNo As System.Windows.Forms.Label
+    Friend WithEvents grpSaveTransaction As System.Windows.Forms.GroupBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents txtSave As System.Windows.Forms.TextBox
+    Friend WithEvents ContextMenuStripSalary As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents DeleteTransactionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PreviewPrintTableToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExportToExcelToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtGrossTotalIncome As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents DeleteAllTransactionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UpdatePANFromNameFromDeducteeMasterForSelectedTransactionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UpdatePANFromNameFromDeducteeMasterForAllTransactionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents chkDeducteeListWithHiddenDeductee As CheckBox
+    Friend WithEvents UpdatePANVerificationFlagFromDeducteeMasterForWhichFlagIsNToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents LinkLabel4 As LinkLabel
+    Friend WithEvents LinkLabel3 As LinkLabel
+    Friend WithEvents LinkLabel1 As LinkLabel
+    Friend WithEvents ChkOldRegime As CheckBox
+    Friend WithEvents ContextMenuStrip1 As ContextMenuStrip
+    Friend WithEvents FillSalaryAmtFromAllQtrToolStripMenuItem As ToolStripMenuItem
+End Class

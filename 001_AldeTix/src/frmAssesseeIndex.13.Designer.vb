@@ -1,0 +1,50 @@
+Partial Class frmAssesseeIndex
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtRoad As System.Windows.Forms.TextBox
+    Friend WithEvents Label91 As System.Windows.Forms.Label
+    Friend WithEvents txtPremises As System.Windows.Forms.TextBox
+    Friend WithEvents Label90 As System.Windows.Forms.Label
+    Friend WithEvents txtFlat As System.Windows.Forms.TextBox
+    Friend WithEvents Label89 As System.Windows.Forms.Label
+    Friend WithEvents cboCategoryMain As System.Windows.Forms.ComboBox
+    Friend WithEvents Label88 As System.Windows.Forms.Label
+    Friend WithEvents txtBranchName As System.Windows.Forms.TextBox
+    Friend WithEvents Label87 As System.Windows.Forms.Label
+    Friend WithEvents txtOfficeName As System.Windows.Forms.TextBox
+    Friend WithEvents Label86 As System.Windows.Forms.Label
+    Friend WithEvents Label85 As System.Windows.Forms.Label
+    Friend WithEvents txtFatherName As System.Windows.Forms.TextBox
+    Friend WithEvents txtLName As System.Windows.Forms.TextBox
+    Friend WithEvents txtMName As System.Windows.Forms.TextBox
+    Friend WithEvents txtFName As System.Windows.Forms.TextBox
+    Friend WithEvents lblFatherName As System.Windows.Forms.Label
+    Friend WithEvents txtPrefix As System.Windows.Forms.TextBox
+    Friend WithEvents Label83 As System.Windows.Forms.Label
+    Friend WithEvents Label82 As System.Windows.Forms.Label
+    Friend WithEvents txtTAN As System.Windows.Forms.TextBox
+    Friend WithEvents txtPAN As System.Windows.Forms.TextBox
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ApplyPresetThemesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ApplyThemeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label253 As System.Windows.Forms.Label
+    Friend WithEvents lbl24GRMar As System.Windows.Forms.Label
+    Friend WithEvents lbl24GRFeb As System.Windows.Forms.Label
+    Friend WithEvents lbl24GRJan As System.Windows.Forms.Label
+    Friend WithEvents lbl24GRDec As System.Windows.Forms.Label
+    Friend WithEvents lbl24GRNov As System.Windows.Forms.Label
+    Friend WithEvents lbl24GROct As System.Windows.Forms.Label
+    Friend WithEvents lbl24GMar As System.Windows.Forms.Label
+    Friend WithEvents lbl24GFeb As System.Windows.Forms.Label
+    Friend WithEvents lbl24GJan As System.Windows.Forms.Label
+    Friend WithEvents lbl24GDec As System.Windows.Forms.Label
+    Friend WithEvents lbl24GNov As System.Windows.Forms.Label
+    Friend WithEvents lbl24GOct As System.Windows.Forms.Label
+    Friend WithEvents lbl24GRSep As System.Windows.Forms.Label
+    Friend WithEvents lbl24GRAug As System.Windows.Forms.Label
+    Friend WithEvents lbl24GRJul As System.Windows.Forms.Label
+    Friend WithEvents lbl24GRJun As System.Windows.Forms.Label
+    Friend WithEvents lbl24GRMay As System.Windows.Forms.Label
+    Friend WithEvents lbl24GRApr As System.Windows.Forms.Label
+    Friend WithEvents lbl24GSep As System.Windows.Forms.Label
+End Class

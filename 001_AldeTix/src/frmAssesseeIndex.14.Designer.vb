@@ -1,0 +1,51 @@
+Partial Class frmAssesseeIndex
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lbl24GAug As System.Windows.Forms.Label
+    Friend WithEvents lbl24GJul As System.Windows.Forms.Label
+    Friend WithEvents lbl24GJun As System.Windows.Forms.Label
+    Friend WithEvents lbl24GMay As System.Windows.Forms.Label
+    Friend WithEvents lbl24GApr As System.Windows.Forms.Label
+    Friend WithEvents Label218 As System.Windows.Forms.Label
+    Friend WithEvents Label219 As System.Windows.Forms.Label
+    Friend WithEvents Label220 As System.Windows.Forms.Label
+    Friend WithEvents Label217 As System.Windows.Forms.Label
+    Friend WithEvents Label221 As System.Windows.Forms.Label
+    Friend WithEvents Label222 As System.Windows.Forms.Label
+    Friend WithEvents Label210 As System.Windows.Forms.Label
+    Friend WithEvents Label209 As System.Windows.Forms.Label
+    Friend WithEvents Label208 As System.Windows.Forms.Label
+    Friend WithEvents Label207 As System.Windows.Forms.Label
+    Friend WithEvents Label206 As System.Windows.Forms.Label
+    Friend WithEvents Label77 As System.Windows.Forms.Label
+    Friend WithEvents Label163 As System.Windows.Forms.Label
+    Friend WithEvents mskDOB As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents mskPIN As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents btnImage As System.Windows.Forms.Button
+    Friend WithEvents mskPRDOB As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents ContextMenuStrip2 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PANToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents grpContacts As System.Windows.Forms.GroupBox
+    Friend WithEvents btnAddress As System.Windows.Forms.Button
+    Friend WithEvents grpAddress As System.Windows.Forms.GroupBox
+    Friend WithEvents btnContact As System.Windows.Forms.Button
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents SearchOnToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TANToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OfficeNameToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AddressToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CityToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FileNoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MobileNoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AadhaarNoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EmailToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents LinkLabel2 As System.Windows.Forms.LinkLabel
+    Friend WithEvents lblOldAssesseeNo As System.Windows.Forms.Label
+    Friend WithEvents ContextMenuStrip3 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ImportMasterFromOldAccessDatabaseToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,55 @@
+Partial Class frmAssesseeIndex
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Label179 As System.Windows.Forms.Label
+    Friend WithEvents txtPRPhone As System.Windows.Forms.TextBox
+    Friend WithEvents txtPRStd As System.Windows.Forms.TextBox
+    Friend WithEvents Label122 As System.Windows.Forms.Label
+    Friend WithEvents Label123 As System.Windows.Forms.Label
+    Friend WithEvents Label124 As System.Windows.Forms.Label
+    Friend WithEvents Label125 As System.Windows.Forms.Label
+    Friend WithEvents txtPRAltPhone As System.Windows.Forms.TextBox
+    Friend WithEvents txtPRAltStd As System.Windows.Forms.TextBox
+    Friend WithEvents optAuthorize As System.Windows.Forms.RadioButton
+    Friend WithEvents optTDSReturn As System.Windows.Forms.RadioButton
+    Friend WithEvents Label180 As System.Windows.Forms.Label
+    Friend WithEvents lblNotAssign As System.Windows.Forms.Label
+    Friend WithEvents Label161 As System.Windows.Forms.Label
+    Friend WithEvents lblRevised As System.Windows.Forms.Label
+    Friend WithEvents Label159 As System.Windows.Forms.Label
+    Friend WithEvents lblRetFiled As System.Windows.Forms.Label
+    Friend WithEvents optCIT As System.Windows.Forms.RadioButton
+    Friend WithEvents optLogin As System.Windows.Forms.RadioButton
+    Friend WithEvents txtPREmail2 As System.Windows.Forms.TextBox
+    Friend WithEvents lbl27EQ4R As System.Windows.Forms.Label
+    Friend WithEvents lbl27EQ3R As System.Windows.Forms.Label
+    Friend WithEvents lbl27EQ2R As System.Windows.Forms.Label
+    Friend WithEvents lbl27EQ1R As System.Windows.Forms.Label
+    Friend WithEvents lbl27Q4R As System.Windows.Forms.Label
+    Friend WithEvents lbl27Q3R As System.Windows.Forms.Label
+    Friend WithEvents lbl27Q2R As System.Windows.Forms.Label
+    Friend WithEvents lbl27Q1R As System.Windows.Forms.Label
+    Friend WithEvents Label181 As System.Windows.Forms.Label
+    Friend WithEvents optGovt As System.Windows.Forms.RadioButton
+    Friend WithEvents txtPREmail1 As System.Windows.Forms.TextBox
+    Friend WithEvents lbl26Q4R As System.Windows.Forms.Label
+    Friend WithEvents Label79 As System.Windows.Forms.Label
+    Friend WithEvents Label178 As System.Windows.Forms.Label
+    Friend WithEvents txtPRMobileNo As System.Windows.Forms.TextBox
+    Friend WithEvents Label177 As System.Windows.Forms.Label
+    Friend WithEvents cboPRState As System.Windows.Forms.ComboBox
+    Friend WithEvents Label176 As System.Windows.Forms.Label
+    Friend WithEvents txtPRPIN As System.Windows.Forms.TextBox
+    Friend WithEvents Label175 As System.Windows.Forms.Label
+    Friend WithEvents txtPRCity As System.Windows.Forms.TextBox
+    Friend WithEvents optBank As System.Windows.Forms.RadioButton
+    Friend WithEvents lbl26Q3R As System.Windows.Forms.Label
+    Friend WithEvents lbl26Q2R As System.Windows.Forms.Label
+    Friend WithEvents lbl26Q1R As System.Windows.Forms.Label
+    Friend WithEvents lbl24Q4R As System.Windows.Forms.Label
+    Friend WithEvents lbl24Q3R As System.Windows.Forms.Label
+    Friend WithEvents lbl24Q2R As System.Windows.Forms.Label
+    Friend WithEvents lbl24Q1R As System.Windows.Forms.Label
+    Friend WithEvents lbl27EQ4 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,56 @@
+Partial Class frmAssesseeIndex
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lbl27EQ3 As System.Windows.Forms.Label
+    Friend WithEvents lbl27EQ2 As System.Windows.Forms.Label
+    Friend WithEvents lbl27EQ1 As System.Windows.Forms.Label
+    Friend WithEvents lbl27Q4 As System.Windows.Forms.Label
+    Friend WithEvents lbl27Q3 As System.Windows.Forms.Label
+    Friend WithEvents lbl27Q2 As System.Windows.Forms.Label
+    Friend WithEvents lbl27Q1 As System.Windows.Forms.Label
+    Friend WithEvents lbl26Q4 As System.Windows.Forms.Label
+    Friend WithEvents Label80 As System.Windows.Forms.Label
+    Friend WithEvents Label202 As System.Windows.Forms.Label
+    Friend WithEvents btnCancel As System.Windows.Forms.Button
+    Friend WithEvents btnModify As System.Windows.Forms.Button
+    Friend WithEvents optTCS As System.Windows.Forms.RadioButton
+    Friend WithEvents btnTDSComputation As System.Windows.Forms.Button
+    Friend WithEvents optSal As System.Windows.Forms.RadioButton
+    Friend WithEvents optNonSal As System.Windows.Forms.RadioButton
+    Friend WithEvents optNonRes As System.Windows.Forms.RadioButton
+    Friend WithEvents grpComputation As System.Windows.Forms.GroupBox
+    Friend WithEvents Label173 As System.Windows.Forms.Label
+    Friend WithEvents lbl26Q3 As System.Windows.Forms.Label
+    Friend WithEvents lbl26Q2 As System.Windows.Forms.Label
+    Friend WithEvents lbl26Q1 As System.Windows.Forms.Label
+    Friend WithEvents lbl24Q4 As System.Windows.Forms.Label
+    Friend WithEvents lbl24Q3 As System.Windows.Forms.Label
+    Friend WithEvents lbl24Q2 As System.Windows.Forms.Label
+    Friend WithEvents lbl24Q1 As System.Windows.Forms.Label
+    Friend WithEvents Label121 As System.Windows.Forms.Label
+    Friend WithEvents Label120 As System.Windows.Forms.Label
+    Friend WithEvents Label119 As System.Windows.Forms.Label
+    Friend WithEvents Label118 As System.Windows.Forms.Label
+    Friend WithEvents Label117 As System.Windows.Forms.Label
+    Friend WithEvents Label116 As System.Windows.Forms.Label
+    Friend WithEvents Label115 As System.Windows.Forms.Label
+    Friend WithEvents Label114 As System.Windows.Forms.Label
+    Friend WithEvents Label113 As System.Windows.Forms.Label
+    Friend WithEvents Label112 As System.Windows.Forms.Label
+    Friend WithEvents Label111 As System.Windows.Forms.Label
+    Friend WithEvents txtPRArea As System.Windows.Forms.TextBox
+    Friend WithEvents Label200 As System.Windows.Forms.Label
+    Friend WithEvents Label182 As System.Windows.Forms.Label
+    Friend WithEvents txtDDORegNo As System.Windows.Forms.TextBox
+    Friend WithEvents txtTDSPassword As System.Windows.Forms.TextBox
+    Friend WithEvents txtTDSLoginID As System.Windows.Forms.TextBox
+    Friend WithEvents Label199 As System.Windows.Forms.Label
+    Friend WithEvents Label186 As System.Windows.Forms.Label
+    Friend WithEvents txtPAORegNo As System.Windows.Forms.TextBox
+    Friend WithEvents Label185 As System.Windows.Forms.Label
+    Friend WithEvents txtDDOCode As System.Windows.Forms.TextBox
+    Friend WithEvents Label184 As System.Windows.Forms.Label
+    Friend WithEvents txtPAOCode As System.Windows.Forms.TextBox
+    Friend WithEvents Label183 As System.Windows.Forms.Label
+    Friend WithEvents Label187 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,66 @@
+Partial Class frmChallan281
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Panel8 As System.Windows.Forms.Panel
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents btnPrintCheque As System.Windows.Forms.Button
+    Friend WithEvents btnDelete As System.Windows.Forms.Button
+    Friend WithEvents btnPrint As System.Windows.Forms.Button
+    Friend WithEvents btnPreview As System.Windows.Forms.Button
+    Friend WithEvents btnSave As System.Windows.Forms.Button
+    Friend WithEvents btnNew As System.Windows.Forms.Button
+    Friend WithEvents Panel7 As System.Windows.Forms.Panel
+    Friend WithEvents txtChallanNo As System.Windows.Forms.TextBox
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents mskPaymentDate As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents txtBSRCode As System.Windows.Forms.TextBox
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents cboPaymentBank As System.Windows.Forms.ComboBox
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents Panel6 As System.Windows.Forms.Panel
+    Friend WithEvents mskChallanDate As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents mskChequeDate As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents cboBankName As System.Windows.Forms.ComboBox
+    Friend WithEvents txtChequeNo As System.Windows.Forms.TextBox
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents lblCess As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents txtTotal As System.Windows.Forms.TextBox
+    Friend WithEvents txtOther As System.Windows.Forms.TextBox
+    Friend WithEvents txtPenalty As System.Windows.Forms.TextBox
+    Friend WithEvents txtInterest As System.Windows.Forms.TextBox
+    Friend WithEvents txtEduCess As System.Windows.Forms.TextBox
+    Friend WithEvents txtSurcharge As System.Windows.Forms.TextBox
+    Friend WithEvents txtFees As System.Windows.Forms.TextBox
+    Friend WithEvents txtIncomeTax As System.Windows.Forms.TextBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Panel4 As System.Windows.Forms.Panel
+    Friend WithEvents radRegularAssessment As System.Windows.Forms.RadioButton
+    Friend WithEvents radTaxPayer As System.Windows.Forms.RadioButton
+    Friend WithEvents cboQuarter As System.Windows.Forms.ComboBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents cboNatureOfPayment As System.Windows.Forms.ComboBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents txtEmail As System.Windows.Forms.TextBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents txtMobile As System.Windows.Forms.TextBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents txtPhone As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+
+End Class

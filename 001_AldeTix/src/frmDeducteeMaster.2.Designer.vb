@@ -1,0 +1,52 @@
+Partial Class frmDeducteeMaster
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents optNonResidence As System.Windows.Forms.RadioButton
+    Friend WithEvents optNonSalary As System.Windows.Forms.RadioButton
+    Friend WithEvents optSalary As System.Windows.Forms.RadioButton
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents btnPreview As System.Windows.Forms.Button
+    Friend WithEvents btnSave As System.Windows.Forms.Button
+    Friend WithEvents btnPANVerification As System.Windows.Forms.Button
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents optTCS As System.Windows.Forms.RadioButton
+    Friend WithEvents sprDeducteeMaster As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprDeducteeMaster_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents picSearch As System.Windows.Forms.PictureBox
+    Friend WithEvents cboSearchBy As System.Windows.Forms.ComboBox
+    Friend WithEvents txtSearch As System.Windows.Forms.TextBox
+    Friend WithEvents lblStatus As System.Windows.Forms.Label
+    Friend WithEvents btnLoginToTRACES As System.Windows.Forms.Button
+    Friend WithEvents btnExportToExcel As System.Windows.Forms.Button
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents DeleteRowToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents InsertBulkRowToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImportMasterFromOldAccessDatabaseToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtDBPath As System.Windows.Forms.TextBox
+    Friend WithEvents DeleteBulkRowToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UntickAllPANVerifiedMarkToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UntickPANVerifiedMarkForSelectedRowToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents chkPANNotVerified As System.Windows.Forms.CheckBox
+    Friend WithEvents radAIR As System.Windows.Forms.RadioButton
+    Friend WithEvents chkDontHaveTRACESID As System.Windows.Forms.CheckBox
+    Friend WithEvents chkChrome As System.Windows.Forms.CheckBox
+    Friend WithEvents rad26QB As System.Windows.Forms.RadioButton
+    Friend WithEvents lblLoginUserID As System.Windows.Forms.Label
+    Friend WithEvents lblLoginTAN As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents cboDeductor As System.Windows.Forms.ComboBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents btnStopWaitCursor As System.Windows.Forms.Button
+    Friend WithEvents chkUseIEMedium As System.Windows.Forms.CheckBox
+    Friend WithEvents grpAddDeducteeFromAssesseeIndex As System.Windows.Forms.GroupBox
+    Friend WithEvents btnAddFromAssesseeIndex As System.Windows.Forms.Button
+    Friend WithEvents sprAssesseeMaster As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprAssesseeMaster_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents btnCancelFromAssesseeIndex As System.Windows.Forms.Button
+End Class

@@ -1,0 +1,55 @@
+Partial Class frmForm130_16
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtSalaryB As System.Windows.Forms.TextBox
+    Friend WithEvents Label66 As System.Windows.Forms.Label
+    Friend WithEvents Label65 As System.Windows.Forms.Label
+    Friend WithEvents Label64 As System.Windows.Forms.Label
+    Friend WithEvents Label62 As System.Windows.Forms.Label
+    Friend WithEvents Label63 As System.Windows.Forms.Label
+    Friend WithEvents Label61 As System.Windows.Forms.Label
+    Friend WithEvents txtSalaryA As System.Windows.Forms.TextBox
+    Friend WithEvents Label60 As System.Windows.Forms.Label
+    Friend WithEvents Label59 As System.Windows.Forms.Label
+    Friend WithEvents Label58 As System.Windows.Forms.Label
+    Friend WithEvents Label57 As System.Windows.Forms.Label
+    Friend WithEvents Label56 As System.Windows.Forms.Label
+    Friend WithEvents Label55 As System.Windows.Forms.Label
+    Friend WithEvents Label54 As System.Windows.Forms.Label
+    Friend WithEvents Label53 As System.Windows.Forms.Label
+    Friend WithEvents Label51 As System.Windows.Forms.Label
+    Friend WithEvents Label78 As System.Windows.Forms.Label
+    Friend WithEvents txtIncomeChargeableToSalary As System.Windows.Forms.TextBox
+    Friend WithEvents txtTotal16Deduction As System.Windows.Forms.TextBox
+    Friend WithEvents Label75 As System.Windows.Forms.Label
+    Friend WithEvents Label76 As System.Windows.Forms.Label
+    Friend WithEvents txtProfTax As System.Windows.Forms.TextBox
+    Friend WithEvents txtEntertainmentAllowance As System.Windows.Forms.TextBox
+    Friend WithEvents Label71 As System.Windows.Forms.Label
+    Friend WithEvents Label72 As System.Windows.Forms.Label
+    Friend WithEvents Label73 As System.Windows.Forms.Label
+    Friend WithEvents txtCurrEmployerSalaryAfterUnderSec10Ded As System.Windows.Forms.TextBox
+    Friend WithEvents txtTaxablePreviousEmployer As System.Windows.Forms.TextBox
+    Friend WithEvents Label68 As System.Windows.Forms.Label
+    Friend WithEvents txtDeduction10 As System.Windows.Forms.TextBox
+    Friend WithEvents sprSection10 As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprSection10_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents Label79 As System.Windows.Forms.Label
+    Friend WithEvents Label81 As System.Windows.Forms.Label
+    Friend WithEvents Label82 As System.Windows.Forms.Label
+    Friend WithEvents Label83 As System.Windows.Forms.Label
+    Friend WithEvents Label105 As System.Windows.Forms.Label
+    Friend WithEvents txtTaxPayableOrRefund As System.Windows.Forms.TextBox
+    Friend WithEvents txtTotalTaxDeducted As System.Windows.Forms.TextBox
+    Friend WithEvents txtTDSPrevEmployer As System.Windows.Forms.TextBox
+    Friend WithEvents txtTaxDeductedCurrEmployer As System.Windows.Forms.TextBox
+    Friend WithEvents txtTaxAfterRelief As System.Windows.Forms.TextBox
+    Friend WithEvents txtRelief As System.Windows.Forms.TextBox
+    Friend WithEvents txtTaxPayble As System.Windows.Forms.TextBox
+    Friend WithEvents txtHealthEduCess As System.Windows.Forms.TextBox
+    Friend WithEvents txtSurcharge As System.Windows.Forms.TextBox
+    Friend WithEvents txtRebate87A As System.Windows.Forms.TextBox
+    Friend WithEvents txtTaxOnTotalIncome As System.Windows.Forms.TextBox
+    Friend WithEvents txtTotalTaxableIncome As TextBox
+    Friend WithEvents txtAgrDed As TextBox
+End Class

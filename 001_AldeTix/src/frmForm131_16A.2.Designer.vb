@@ -1,0 +1,57 @@
+Partial Class frmForm131_16A
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents chkPrintCertificateNo As System.Windows.Forms.CheckBox
+    Friend WithEvents chkSerialNo As System.Windows.Forms.CheckBox
+    Friend WithEvents txtCertificateNo As System.Windows.Forms.TextBox
+    Friend WithEvents txtAutoNumber As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents lblAssesseeNo As System.Windows.Forms.Label
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtTop As System.Windows.Forms.TextBox
+    Friend WithEvents txtLeft As System.Windows.Forms.TextBox
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents btnDeleteAll As System.Windows.Forms.Button
+    Friend WithEvents grpExportCertificate As System.Windows.Forms.GroupBox
+    Friend WithEvents cmdExit As System.Windows.Forms.Button
+    Friend WithEvents btnBulkExport As System.Windows.Forms.Button
+    Friend WithEvents btnBrowse As System.Windows.Forms.Button
+    Friend WithEvents txtPath As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents btnDeleteSelected As System.Windows.Forms.Button
+    Friend WithEvents btnPrint As System.Windows.Forms.Button
+    Friend WithEvents btnPreview As System.Windows.Forms.Button
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents btnExportCertificate As System.Windows.Forms.Button
+    Friend WithEvents btnGenerateCertificate As System.Windows.Forms.Button
+    Friend WithEvents lblCertificateID As System.Windows.Forms.Label
+    Friend WithEvents chkSelectedRecord As System.Windows.Forms.CheckBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents cboCertificateList As System.Windows.Forms.ComboBox
+    Friend WithEvents cboQuarter As System.Windows.Forms.ComboBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label106 As System.Windows.Forms.Label
+    Friend WithEvents cboCertificateStatus As System.Windows.Forms.ComboBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents chkDoNotPrintCertificateWhoseTDSISZero As System.Windows.Forms.CheckBox
+    Friend WithEvents radCorporateNonResidance As System.Windows.Forms.RadioButton
+    Friend WithEvents radCorporate As System.Windows.Forms.RadioButton
+    Friend WithEvents radManual As System.Windows.Forms.RadioButton
+    Friend WithEvents rad27Q As System.Windows.Forms.RadioButton
+    Friend WithEvents rad26Q As System.Windows.Forms.RadioButton
+    Friend WithEvents tab16A As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents txtTotalTaxDeposited As System.Windows.Forms.TextBox
+    Friend WithEvents txtTotalTaxDeducted As System.Windows.Forms.TextBox
+    Friend WithEvents txtReceiptNumber As System.Windows.Forms.TextBox
+    Friend WithEvents txtQuarter As System.Windows.Forms.TextBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents txtAmtPaidTotal As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,56 @@
+Partial Class frmForm133_27D
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents grpExportCertificate As GroupBox
+    Friend WithEvents cmdExit As Button
+    Friend WithEvents btnBulkExport As Button
+    Friend WithEvents btnBrowse As Button
+    Friend WithEvents txtPath As TextBox
+    Friend WithEvents Label3 As Label
+    Friend WithEvents cboBranch As ComboBox
+    Friend WithEvents lblBranch As Label
+    Friend WithEvents btnSave As Button
+    Friend WithEvents radCorporate As RadioButton
+    Friend WithEvents radManual As RadioButton
+    Friend WithEvents rad27EQ As RadioButton
+    Friend WithEvents cboCertificateStatus As ComboBox
+    Friend WithEvents Label6 As Label
+    Friend WithEvents chkPrintCertificateNo As CheckBox
+    Friend WithEvents chkSerialNo As CheckBox
+    Friend WithEvents txtCertificateNo As TextBox
+    Friend WithEvents txtAutoNumber As TextBox
+    Friend WithEvents Label4 As Label
+    Friend WithEvents lblAssesseeNo As Label
+    Friend WithEvents GroupBox1 As GroupBox
+    Friend WithEvents txtTop As TextBox
+    Friend WithEvents txtLeft As TextBox
+    Friend WithEvents Label44 As Label
+    Friend WithEvents Label45 As Label
+    Friend WithEvents btnDeleteAll As Button
+    Friend WithEvents btnDeleteSelected As Button
+    Friend WithEvents btnPrint As Button
+    Friend WithEvents btnPreview As Button
+    Friend WithEvents btnClose As Button
+    Friend WithEvents btnExportCertificate As Button
+    Friend WithEvents btnGenerateCertificate As Button
+    Friend WithEvents lblCertificateID As Label
+    Friend WithEvents chkSelectedRecord As CheckBox
+    Friend WithEvents Label5 As Label
+    Friend WithEvents cboCertificateList As ComboBox
+    Friend WithEvents cboQuarter As ComboBox
+    Friend WithEvents Label2 As Label
+    Friend WithEvents Label1 As Label
+    Friend WithEvents Label106 As Label
+    Friend WithEvents tab27D As TabControl
+    Friend WithEvents TabPage1 As TabPage
+    Friend WithEvents Button1 As Button
+    Friend WithEvents Label10 As Label
+    Friend WithEvents txtPRN As TextBox
+    Friend WithEvents chkShowAmtPaidTotal As CheckBox
+    Friend WithEvents mskPeriodTo As MaskedTextBox
+    Friend WithEvents mskPeriodFrom As MaskedTextBox
+    Friend WithEvents txtTotalTaxDeposited As TextBox
+    Friend WithEvents txtTotalTaxDeducted As TextBox
+    Friend WithEvents txtReceiptNumber As TextBox
+End Class

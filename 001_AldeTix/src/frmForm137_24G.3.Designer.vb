@@ -1,0 +1,51 @@
+Partial Class frmForm137_24G
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtTotalTDSRemitted As System.Windows.Forms.TextBox
+    Friend WithEvents Label48 As System.Windows.Forms.Label
+    Friend WithEvents Label49 As System.Windows.Forms.Label
+    Friend WithEvents txtCountOfDDO As System.Windows.Forms.TextBox
+    Friend WithEvents sprNotes As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprNotes_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprDDODetailsRevised As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprDDODetailsRevised_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents Label54 As System.Windows.Forms.Label
+    Friend WithEvents lblMonthEnding As System.Windows.Forms.Label
+    Friend WithEvents lblFY As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents btnSave As System.Windows.Forms.Button
+    Friend WithEvents btnCreateFile As System.Windows.Forms.Button
+    Friend WithEvents btnOpenValidationUtility As System.Windows.Forms.Button
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents btnImportTextFile As System.Windows.Forms.Button
+    Friend WithEvents lblOldAssesseeNo As System.Windows.Forms.Label
+    Friend WithEvents lblAssesseeNo As System.Windows.Forms.Label
+    Friend WithEvents ContextMenuStripOriginal As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents InsertRowSingleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InsertBulkRowToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteRowSingleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DeleteRowBulkGiveRageOfRowsToBeDeletedToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuStripRevised As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents DeleteRowToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InsertBulkRowToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnVerifyPAN As System.Windows.Forms.Button
+    Friend WithEvents btnFillFromMaster As System.Windows.Forms.Button
+    Friend WithEvents txtPRMobileNo As System.Windows.Forms.TextBox
+    Friend WithEvents Label59 As System.Windows.Forms.Label
+    Friend WithEvents CboPRCountry As System.Windows.Forms.ComboBox
+    Friend WithEvents msktxtAOTAN As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label55 As System.Windows.Forms.Label
+    Friend WithEvents msktxtSplTAN As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents txtAGCode As System.Windows.Forms.TextBox
+    Friend WithEvents Label58 As System.Windows.Forms.Label
+    Friend WithEvents Label57 As System.Windows.Forms.Label
+    Friend WithEvents txtPRMName As System.Windows.Forms.TextBox
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents txtPRFName As System.Windows.Forms.TextBox
+    Friend WithEvents Label56 As System.Windows.Forms.Label
+    Friend WithEvents CboAOCountry As System.Windows.Forms.ComboBox
+    Friend WithEvents Label60 As System.Windows.Forms.Label
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents sprValidation As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprValidation_Sheet1 As FarPoint.Win.Spread.SheetView
+End Class

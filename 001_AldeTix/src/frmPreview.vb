@@ -1,0 +1,63 @@
+Imports Syncfusion.Pdf
+Imports Syncfusion.DocToPDFConverter
+Imports System.IO
+Imports CrystalDecisions.CrystalReports.Engine
+Imports CrystalDecisions.Shared
+
+Public Class frmPreview
+    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Me.MdiParent = MDIParent1
+        Me.BackColor = frmAssesseeIndex.BackColor
+
+        ' Only an expired demo licence hides the viewer's print and export buttons.
+        If GalreRen_TDS.LicenseType = GalreRen_TDS.License_Type.DEMO_EXPIRED Then
+            CrystalReportViewer1.ShowPrintButton = False
+            CrystalReportViewer1.ShowExportButton = False
+        End If
+    End Sub
+
+
+    ''' <summary>
+    ''' Exports the viewed report to Word, converts that file to PDF at the chosen path, then
+    ''' deletes the Word file.
+    ''' </summary>
+    Private Sub btnExportPDF_Click(sender As Object, e As EventArgs) Handles btnExportPDF.Click
+        Try
+            ' CType throws if the viewer's source is not a ReportDocument; the Catch reports it.
+            Report.ReportToView = CType(CrystalReportViewer1.ReportSource, ReportDocument)
+            Dim _SaveFileDialog As New SaveFileDialog
+            _SaveFileDialog.Filter = "PDF Files (*.pdf)|*.pdf"
+            If _SaveFileDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
+
+                Dim DiskOpt As New DiskFileDestinationOptions
+                Dim WordOpt As New PdfRtfWordFormatOptions
+                ' The Word file sits beside the chosen PDF, e.g. C:\out\a.pdf gives C:\out\a.doc.
+                ' Conversion and deletion repeat this expression, so all three must stay alike.
+                DiskOpt.DiskFileName = _SaveFileDialog.FileName.Replace(".pdf", ".doc")
+
+                With Report.ReportToView.ExportOptions
+                    .ExportDestinationType = ExportDestinationType.DiskFile
+                    .ExportFormatType = ExportFormatType.WordForWindows
+                    .DestinationOptions = DiskOpt
+                    .FormatOptions = WordOpt
+                End With
+                Report.ReportToView.Export()
+                Dim converter As New DocToPDFConverter()
+                Dim Pdoc As PdfDocument = converter.ConvertToPDF(_SaveFileDialog.FileName.Replace(".pdf", ".doc"))
+
+                DiskOpt.DiskFileName = GalreRen_TDS.strSharedFolderPath & "\" & frmAssesseeIndex.txtTAN.Text & ".pdf"
+
+                Pdoc.Save(_SaveFileDialog.FileName)
+
+                File.Delete(_SaveFileDialog.FileName.Replace(".pdf", ".doc"))
+
+                Pdoc.Close()
+                converter.Dispose()
+
+                MessageBox.Show("Export Successfully")
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        End Try
+    End Sub
+End Class

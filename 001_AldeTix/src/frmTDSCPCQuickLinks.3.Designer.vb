@@ -1,0 +1,55 @@
+Partial Class frmTDSCPCQuickLinks
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cboFormType As System.Windows.Forms.ComboBox
+    Friend WithEvents cboQuarter As System.Windows.Forms.ComboBox
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents cboFY As System.Windows.Forms.ComboBox
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents txtPRN As System.Windows.Forms.TextBox
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents Label50 As System.Windows.Forms.Label
+    Friend WithEvents Label49 As System.Windows.Forms.Label
+    Friend WithEvents Label48 As System.Windows.Forms.Label
+    Friend WithEvents txtChallanAmount As System.Windows.Forms.TextBox
+    Friend WithEvents txtChallanNo As System.Windows.Forms.TextBox
+    Friend WithEvents txtBSRCode As System.Windows.Forms.TextBox
+    Friend WithEvents txtPAN1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtAmount3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtAmount2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtAmount1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtPAN3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtPAN2 As System.Windows.Forms.TextBox
+    Friend WithEvents cmdSubmittRequestConsolidate As System.Windows.Forms.Button
+    Friend WithEvents mskDateOFDeposit As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents lblTANRegistration As System.Windows.Forms.LinkLabel
+    Friend WithEvents lblChangeProfile As System.Windows.Forms.LinkLabel
+    Friend WithEvents lblDeductorLogin As System.Windows.Forms.LinkLabel
+    Friend WithEvents lblVerifyCertificate As System.Windows.Forms.LinkLabel
+    Friend WithEvents lblViewBINDetails As System.Windows.Forms.LinkLabel
+    Friend WithEvents lblChallanStatus As System.Windows.Forms.LinkLabel
+    Friend WithEvents lblRefundRequest As System.Windows.Forms.LinkLabel
+    Friend WithEvents lblForm27DDownload As System.Windows.Forms.LinkLabel
+    Friend WithEvents lblForm16Download As System.Windows.Forms.LinkLabel
+    Friend WithEvents lblForm16ADownload As System.Windows.Forms.LinkLabel
+    Friend WithEvents lblRequestJustificationReportDownload As System.Windows.Forms.LinkLabel
+    Friend WithEvents lblRequestConsolidateFile As System.Windows.Forms.LinkLabel
+    Friend WithEvents lblFileRequestedForDownload As System.Windows.Forms.LinkLabel
+    Friend WithEvents lblDownloadJustificationReport As System.Windows.Forms.LinkLabel
+    Friend WithEvents lblDownload27D As System.Windows.Forms.LinkLabel
+    Friend WithEvents lblDownloadForm16 As System.Windows.Forms.LinkLabel
+    Friend WithEvents lblDownload16A As System.Windows.Forms.LinkLabel
+    Friend WithEvents lblDownloadConsolidateFile As System.Windows.Forms.LinkLabel
+    Friend WithEvents LinkLabel4 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LinkLabel3 As System.Windows.Forms.LinkLabel
+    Friend WithEvents LinkLabel2 As System.Windows.Forms.LinkLabel
+    Friend WithEvents lblOnlineCorrectionUserGuide As System.Windows.Forms.LinkLabel
+    Friend WithEvents lblViewedSavedStatement As System.Windows.Forms.LinkLabel
+    Friend WithEvents lblCorrectionReadyForSubmission As System.Windows.Forms.LinkLabel
+End Class

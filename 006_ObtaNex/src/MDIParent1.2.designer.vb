@@ -1,0 +1,57 @@
+Partial Class MDIParent1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStripStatusLabel As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents StatusStrip As System.Windows.Forms.StatusStrip
+    Friend WithEvents MenuStrip As System.Windows.Forms.MenuStrip
+    Friend WithEvents GalreRenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TDSTCSReturnToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Form24GToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Form24QToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Form26QToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Form27QToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Form27EQToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Form26QAToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Form26QAAToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CertificateToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Form16TRACESToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Form16AToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Form27DToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SalaryRelatedFormToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Form12BAToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Form10EToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OtherTDSFormToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Form15HOldToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Form13ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Form15CAToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Form15CBToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AuditFormToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ApplicationSettingToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents OnlineServicesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ReportsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BackupToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblCompanyName As System.Windows.Forms.Label
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents OptionsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DoNotUseFVUJarFileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Form16ASoftwareToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TDSCPCQuickLinksToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NSDLQuickLinksToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblLicenseStatus As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents lblLicenseProduct As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel3 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel4 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents lblLicenseFY As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel5 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents lblExpire As System.Windows.Forms.ToolStripStatusLabel
+End Class

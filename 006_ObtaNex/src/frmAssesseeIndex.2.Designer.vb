@@ -1,0 +1,4 @@
+Partial Class frmAssesseeIndex
+    Inherits System.Windows.Forms.Form
+
+End Class

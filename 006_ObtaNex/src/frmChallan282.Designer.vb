@@ -1,0 +1,1477 @@
+Partial Class frmChallan282
+    Inherits System.Windows.Forms.Form
+
+#Region "Windows Form Designer generated code "
+    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmChallan282))
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.Panel7 = New System.Windows.Forms.Panel()
+        Me.btnRefresh = New System.Windows.Forms.Button()
+        Me.btnBankMaster = New System.Windows.Forms.Button()
+        Me.txtPaymentBank = New System.Windows.Forms.TextBox()
+        Me.Label15 = New System.Windows.Forms.Label()
+        Me.txtChallanNo = New System.Windows.Forms.TextBox()
+        Me.Label35 = New System.Windows.Forms.Label()
+        Me.mskPaymentDate = New System.Windows.Forms.MaskedTextBox()
+        Me.Label34 = New System.Windows.Forms.Label()
+        Me.txtBSRCode = New System.Windows.Forms.TextBox()
+        Me.Label33 = New System.Windows.Forms.Label()
+        Me.cboPaymentBank = New System.Windows.Forms.ComboBox()
+        Me.Label32 = New System.Windows.Forms.Label()
+        Me.Label31 = New System.Windows.Forms.Label()
+        Me.Panel6 = New System.Windows.Forms.Panel()
+        Me.mskChallanDate = New System.Windows.Forms.MaskedTextBox()
+        Me.mskChequeDate = New System.Windows.Forms.MaskedTextBox()
+        Me.cboBankName = New System.Windows.Forms.ComboBox()
+        Me.txtChequeNo = New System.Windows.Forms.TextBox()
+        Me.Label30 = New System.Windows.Forms.Label()
+        Me.Label29 = New System.Windows.Forms.Label()
+        Me.Label28 = New System.Windows.Forms.Label()
+        Me.Label27 = New System.Windows.Forms.Label()
+        Me.Panel5 = New System.Windows.Forms.Panel()
+        Me.Label26 = New System.Windows.Forms.Label()
+        Me.Label25 = New System.Windows.Forms.Label()
+        Me.Label24 = New System.Windows.Forms.Label()
+        Me.Label23 = New System.Windows.Forms.Label()
+        Me.lblCess = New System.Windows.Forms.Label()
+        Me.Label21 = New System.Windows.Forms.Label()
+        Me.Label19 = New System.Windows.Forms.Label()
+        Me.txtTotal = New System.Windows.Forms.TextBox()
+        Me.txtOther = New System.Windows.Forms.TextBox()
+        Me.txtPenalty = New System.Windows.Forms.TextBox()
+        Me.txtInterest = New System.Windows.Forms.TextBox()
+        Me.txtEduCess = New System.Windows.Forms.TextBox()
+        Me.txtSurcharge = New System.Windows.Forms.TextBox()
+        Me.txtIncomeTax = New System.Windows.Forms.TextBox()
+        Me.Label18 = New System.Windows.Forms.Label()
+        Me.Label17 = New System.Windows.Forms.Label()
+        Me.Panel4 = New System.Windows.Forms.Panel()
+        Me.radRegularAssmtTax = New System.Windows.Forms.RadioButton()
+        Me.radSATax = New System.Windows.Forms.RadioButton()
+        Me.radAdvTax = New System.Windows.Forms.RadioButton()
+        Me.txtInstallmentNo = New System.Windows.Forms.TextBox()
+        Me.Label6 = New System.Windows.Forms.Label()
+        Me.Label7 = New System.Windows.Forms.Label()
+        Me.Panel3 = New System.Windows.Forms.Panel()
+        Me.lblFY = New System.Windows.Forms.Label()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.chkPANBarCode = New System.Windows.Forms.CheckBox()
+        Me.txtEmail = New System.Windows.Forms.TextBox()
+        Me.Label14 = New System.Windows.Forms.Label()
+        Me.txtMobile = New System.Windows.Forms.TextBox()
+        Me.Label13 = New System.Windows.Forms.Label()
+        Me.txtPhone = New System.Windows.Forms.TextBox()
+        Me.Label12 = New System.Windows.Forms.Label()
+        Me.cboState = New System.Windows.Forms.ComboBox()
+        Me.txtPin = New System.Windows.Forms.TextBox()
+        Me.txtAddress5 = New System.Windows.Forms.TextBox()
+        Me.txtAddress4 = New System.Windows.Forms.TextBox()
+        Me.txtAddress3 = New System.Windows.Forms.TextBox()
+        Me.txtAddress2 = New System.Windows.Forms.TextBox()
+        Me.txtAddress1 = New System.Windows.Forms.TextBox()
+        Me.Label11 = New System.Windows.Forms.Label()
+        Me.txtName = New System.Windows.Forms.TextBox()
+        Me.cboAY = New System.Windows.Forms.ComboBox()
+        Me.txtPAN = New System.Windows.Forms.TextBox()
+        Me.Label10 = New System.Windows.Forms.Label()
+        Me.Label9 = New System.Windows.Forms.Label()
+        Me.Label8 = New System.Windows.Forms.Label()
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.radGiftTax = New System.Windows.Forms.RadioButton()
+        Me.radWealthTax = New System.Windows.Forms.RadioButton()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.radEstateDuty = New System.Windows.Forms.RadioButton()
+        Me.cboChallanList = New System.Windows.Forms.ComboBox()
+        Me.radSecTranTax = New System.Windows.Forms.RadioButton()
+        Me.btnPrintCheque = New System.Windows.Forms.Button()
+        Me.radExpenditureTax = New System.Windows.Forms.RadioButton()
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox()
+        Me.txtTop = New System.Windows.Forms.TextBox()
+        Me.txtLeft = New System.Windows.Forms.TextBox()
+        Me.Label37 = New System.Windows.Forms.Label()
+        Me.Label36 = New System.Windows.Forms.Label()
+        Me.lblAssesseeNo = New System.Windows.Forms.Label()
+        Me.lblChallanID = New System.Windows.Forms.Label()
+        Me.radInterestTax = New System.Windows.Forms.RadioButton()
+        Me.radHotelTax = New System.Windows.Forms.RadioButton()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.Panel8 = New System.Windows.Forms.Panel()
+        Me.btnEPaymentChrome = New System.Windows.Forms.Button()
+        Me.btnEPaymentWeb = New System.Windows.Forms.Button()
+        Me.btnClose = New System.Windows.Forms.Button()
+        Me.btnEPayment = New System.Windows.Forms.Button()
+        Me.btnDelete = New System.Windows.Forms.Button()
+        Me.btnPrint = New System.Windows.Forms.Button()
+        Me.btnPreview = New System.Windows.Forms.Button()
+        Me.btnSave = New System.Windows.Forms.Button()
+        Me.btnNew = New System.Windows.Forms.Button()
+        Me.Panel1.SuspendLayout
+        Me.Panel7.SuspendLayout
+        Me.Panel6.SuspendLayout
+        Me.Panel5.SuspendLayout
+        Me.Panel4.SuspendLayout
+        Me.Panel3.SuspendLayout
+        Me.Panel2.SuspendLayout
+        Me.GroupBox1.SuspendLayout
+        Me.Panel8.SuspendLayout
+        Me.SuspendLayout
+        '
+        'Panel1
+        '
+        Me.Panel1.Controls.Add(Me.Panel7)
+        Me.Panel1.Controls.Add(Me.Panel6)
+        Me.Panel1.Controls.Add(Me.Panel5)
+        Me.Panel1.Controls.Add(Me.Panel4)
+        Me.Panel1.Controls.Add(Me.Panel3)
+        Me.Panel1.Controls.Add(Me.Panel2)
+        Me.Panel1.Controls.Add(Me.Panel8)
+        Me.Panel1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel1.Location = New System.Drawing.Point(0, 0)
+        Me.Panel1.Margin = New System.Windows.Forms.Padding(4)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(1589, 828)
+        Me.Panel1.TabIndex = 0
+        '
+        'Panel7
+        '
+        Me.Panel7.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.Panel7.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Panel7.Controls.Add(Me.btnRefresh)
+        Me.Panel7.Controls.Add(Me.btnBankMaster)
+        Me.Panel7.Controls.Add(Me.txtPaymentBank)
+        Me.Panel7.Controls.Add(Me.Label15)
+        Me.Panel7.Controls.Add(Me.txtChallanNo)
+        Me.Panel7.Controls.Add(Me.Label35)
+        Me.Panel7.Controls.Add(Me.mskPaymentDate)
+        Me.Panel7.Controls.Add(Me.Label34)
+        Me.Panel7.Controls.Add(Me.txtBSRCode)
+        Me.Panel7.Controls.Add(Me.Label33)
+        Me.Panel7.Controls.Add(Me.cboPaymentBank)
+        Me.Panel7.Controls.Add(Me.Label32)
+        Me.Panel7.Controls.Add(Me.Label31)
+        Me.Panel7.Location = New System.Drawing.Point(467, 567)
+        Me.Panel7.Margin = New System.Windows.Forms.Padding(4)
+        Me.Panel7.Name = "Panel7"
+        Me.Panel7.Size = New System.Drawing.Size(683, 199)
+        Me.Panel7.TabIndex = 5
+        '
+        'btnRefresh
+        '
+        Me.btnRefresh.BackColor = System.Drawing.Color.Transparent
+        Me.btnRefresh.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.btnRefresh.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnRefresh.Location = New System.Drawing.Point(428, 22)
+        Me.btnRefresh.Margin = New System.Windows.Forms.Padding(4)
+        Me.btnRefresh.Name = "btnRefresh"
+        Me.btnRefresh.Size = New System.Drawing.Size(72, 33)
+        Me.btnRefresh.TabIndex = 18
+        Me.btnRefresh.Text = "&Refresh"
+        Me.btnRefresh.UseVisualStyleBackColor = false
+        '
+        'btnBankMaster
+        '
+        Me.btnBankMaster.BackColor = System.Drawing.Color.Transparent
+        Me.btnBankMaster.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.btnBankMaster.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnBankMaster.Location = New System.Drawing.Point(505, 22)
+        Me.btnBankMaster.Margin = New System.Windows.Forms.Padding(4)
+        Me.btnBankMaster.Name = "btnBankMaster"
+        Me.btnBankMaster.Size = New System.Drawing.Size(159, 33)
+        Me.btnBankMaster.TabIndex = 17
+        Me.btnBankMaster.Text = "Bank Branch &Master"
+        Me.btnBankMaster.UseVisualStyleBackColor = false
+        '
+        'txtPaymentBank
+        '
+        Me.txtPaymentBank.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtPaymentBank.Font = New System.Drawing.Font("Microsoft Sans Serif", 9!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.txtPaymentBank.Location = New System.Drawing.Point(129, 57)
+        Me.txtPaymentBank.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtPaymentBank.Name = "txtPaymentBank"
+        Me.txtPaymentBank.Size = New System.Drawing.Size(534, 24)
+        Me.txtPaymentBank.TabIndex = 15
+        '
+        'Label15
+        '
+        Me.Label15.AutoSize = true
+        Me.Label15.BackColor = System.Drawing.Color.Transparent
+        Me.Label15.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.Label15.Location = New System.Drawing.Point(4, 55)
+        Me.Label15.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label15.Name = "Label15"
+        Me.Label15.Size = New System.Drawing.Size(106, 20)
+        Me.Label15.TabIndex = 8
+        Me.Label15.Text = "Bank Branch"
+        '
+        'txtChallanNo
+        '
+        Me.txtChallanNo.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtChallanNo.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtChallanNo.Font = New System.Drawing.Font("Microsoft Sans Serif", 9!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.txtChallanNo.Location = New System.Drawing.Point(131, 144)
+        Me.txtChallanNo.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtChallanNo.Name = "txtChallanNo"
+        Me.txtChallanNo.Size = New System.Drawing.Size(107, 24)
+        Me.txtChallanNo.TabIndex = 7
+        '
+        'Label35
+        '
+        Me.Label35.AutoSize = true
+        Me.Label35.BackColor = System.Drawing.Color.Transparent
+        Me.Label35.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.Label35.Location = New System.Drawing.Point(4, 145)
+        Me.Label35.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label35.Name = "Label35"
+        Me.Label35.Size = New System.Drawing.Size(121, 20)
+        Me.Label35.TabIndex = 6
+        Me.Label35.Text = "Challan Sr. No."
+        '
+        'mskPaymentDate
+        '
+        Me.mskPaymentDate.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.mskPaymentDate.Font = New System.Drawing.Font("Microsoft Sans Serif", 9!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.mskPaymentDate.Location = New System.Drawing.Point(131, 116)
+        Me.mskPaymentDate.Margin = New System.Windows.Forms.Padding(4)
+        Me.mskPaymentDate.Mask = "##/##/####"
+        Me.mskPaymentDate.Name = "mskPaymentDate"
+        Me.mskPaymentDate.Size = New System.Drawing.Size(107, 24)
+        Me.mskPaymentDate.TabIndex = 5
+        '
+        'Label34
+        '
+        Me.Label34.AutoSize = true
+        Me.Label34.BackColor = System.Drawing.Color.Transparent
+        Me.Label34.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.Label34.Location = New System.Drawing.Point(4, 116)
+        Me.Label34.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label34.Name = "Label34"
+        Me.Label34.Size = New System.Drawing.Size(115, 20)
+        Me.Label34.TabIndex = 4
+        Me.Label34.Text = "Payment Date"
+        '
+        'txtBSRCode
+        '
+        Me.txtBSRCode.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtBSRCode.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtBSRCode.Font = New System.Drawing.Font("Microsoft Sans Serif", 9!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.txtBSRCode.Location = New System.Drawing.Point(131, 86)
+        Me.txtBSRCode.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtBSRCode.Name = "txtBSRCode"
+        Me.txtBSRCode.Size = New System.Drawing.Size(107, 24)
+        Me.txtBSRCode.TabIndex = 3
+        '
+        'Label33
+        '
+        Me.Label33.AutoSize = true
+        Me.Label33.BackColor = System.Drawing.Color.Transparent
+        Me.Label33.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.Label33.Location = New System.Drawing.Point(4, 86)
+        Me.Label33.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label33.Name = "Label33"
+        Me.Label33.Size = New System.Drawing.Size(88, 20)
+        Me.Label33.TabIndex = 2
+        Me.Label33.Text = "BSR Code"
+        '
+        'cboPaymentBank
+        '
+        Me.cboPaymentBank.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboPaymentBank.Font = New System.Drawing.Font("Microsoft Sans Serif", 9!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.cboPaymentBank.FormattingEnabled = true
+        Me.cboPaymentBank.Location = New System.Drawing.Point(129, 25)
+        Me.cboPaymentBank.Margin = New System.Windows.Forms.Padding(4)
+        Me.cboPaymentBank.Name = "cboPaymentBank"
+        Me.cboPaymentBank.Size = New System.Drawing.Size(295, 26)
+        Me.cboPaymentBank.TabIndex = 1
+        '
+        'Label32
+        '
+        Me.Label32.AutoSize = true
+        Me.Label32.BackColor = System.Drawing.Color.Transparent
+        Me.Label32.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.Label32.Location = New System.Drawing.Point(4, 26)
+        Me.Label32.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label32.Name = "Label32"
+        Me.Label32.Size = New System.Drawing.Size(80, 20)
+        Me.Label32.TabIndex = 0
+        Me.Label32.Text = "Bank List"
+        '
+        'Label31
+        '
+        Me.Label31.AutoSize = true
+        Me.Label31.BackColor = System.Drawing.Color.Transparent
+        Me.Label31.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.Label31.Location = New System.Drawing.Point(125, 2)
+        Me.Label31.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label31.Name = "Label31"
+        Me.Label31.Size = New System.Drawing.Size(476, 20)
+        Me.Label31.TabIndex = 7
+        Me.Label31.Text = "RECEIVING BANK DETAILS - to be filled after payment"
+        '
+        'Panel6
+        '
+        Me.Panel6.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.Panel6.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Panel6.Controls.Add(Me.mskChallanDate)
+        Me.Panel6.Controls.Add(Me.mskChequeDate)
+        Me.Panel6.Controls.Add(Me.cboBankName)
+        Me.Panel6.Controls.Add(Me.txtChequeNo)
+        Me.Panel6.Controls.Add(Me.Label30)
+        Me.Panel6.Controls.Add(Me.Label29)
+        Me.Panel6.Controls.Add(Me.Label28)
+        Me.Panel6.Controls.Add(Me.Label27)
+        Me.Panel6.Location = New System.Drawing.Point(465, 490)
+        Me.Panel6.Margin = New System.Windows.Forms.Padding(4)
+        Me.Panel6.Name = "Panel6"
+        Me.Panel6.Size = New System.Drawing.Size(683, 72)
+        Me.Panel6.TabIndex = 4
+        '
+        'mskChallanDate
+        '
+        Me.mskChallanDate.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.mskChallanDate.Font = New System.Drawing.Font("Microsoft Sans Serif", 9!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.mskChallanDate.Location = New System.Drawing.Point(571, 42)
+        Me.mskChallanDate.Margin = New System.Windows.Forms.Padding(4)
+        Me.mskChallanDate.Mask = "##/##/####"
+        Me.mskChallanDate.Name = "mskChallanDate"
+        Me.mskChallanDate.Size = New System.Drawing.Size(109, 24)
+        Me.mskChallanDate.TabIndex = 7
+        '
+        'mskChequeDate
+        '
+        Me.mskChequeDate.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.mskChequeDate.Font = New System.Drawing.Font("Microsoft Sans Serif", 9!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.mskChequeDate.Location = New System.Drawing.Point(571, 12)
+        Me.mskChequeDate.Margin = New System.Windows.Forms.Padding(4)
+        Me.mskChequeDate.Mask = "##/##/####"
+        Me.mskChequeDate.Name = "mskChequeDate"
+        Me.mskChequeDate.Size = New System.Drawing.Size(109, 24)
+        Me.mskChequeDate.TabIndex = 3
+        '
+        'cboBankName
+        '
+        Me.cboBankName.Font = New System.Drawing.Font("Microsoft Sans Serif", 9!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.cboBankName.FormattingEnabled = true
+        Me.cboBankName.Location = New System.Drawing.Point(129, 41)
+        Me.cboBankName.Margin = New System.Windows.Forms.Padding(4)
+        Me.cboBankName.Name = "cboBankName"
+        Me.cboBankName.Size = New System.Drawing.Size(292, 26)
+        Me.cboBankName.TabIndex = 5
+        '
+        'txtChequeNo
+        '
+        Me.txtChequeNo.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtChequeNo.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtChequeNo.Font = New System.Drawing.Font("Microsoft Sans Serif", 9!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.txtChequeNo.Location = New System.Drawing.Point(129, 9)
+        Me.txtChequeNo.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtChequeNo.Name = "txtChequeNo"
+        Me.txtChequeNo.Size = New System.Drawing.Size(107, 24)
+        Me.txtChequeNo.TabIndex = 1
+        '
+        'Label30
+        '
+        Me.Label30.AutoSize = true
+        Me.Label30.BackColor = System.Drawing.Color.Transparent
+        Me.Label30.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.Label30.Location = New System.Drawing.Point(459, 42)
+        Me.Label30.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label30.Name = "Label30"
+        Me.Label30.Size = New System.Drawing.Size(106, 20)
+        Me.Label30.TabIndex = 6
+        Me.Label30.Text = "Challan Date"
+        '
+        'Label29
+        '
+        Me.Label29.AutoSize = true
+        Me.Label29.BackColor = System.Drawing.Color.Transparent
+        Me.Label29.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.Label29.Location = New System.Drawing.Point(4, 42)
+        Me.Label29.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label29.Name = "Label29"
+        Me.Label29.Size = New System.Drawing.Size(81, 20)
+        Me.Label29.TabIndex = 4
+        Me.Label29.Text = "Drawn on"
+        '
+        'Label28
+        '
+        Me.Label28.AutoSize = true
+        Me.Label28.BackColor = System.Drawing.Color.Transparent
+        Me.Label28.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.Label28.Location = New System.Drawing.Point(459, 11)
+        Me.Label28.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label28.Name = "Label28"
+        Me.Label28.Size = New System.Drawing.Size(45, 20)
+        Me.Label28.TabIndex = 2
+        Me.Label28.Text = "Date"
+        '
+        'Label27
+        '
+        Me.Label27.AutoSize = true
+        Me.Label27.BackColor = System.Drawing.Color.Transparent
+        Me.Label27.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.Label27.Location = New System.Drawing.Point(4, 11)
+        Me.Label27.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label27.Name = "Label27"
+        Me.Label27.Size = New System.Drawing.Size(96, 20)
+        Me.Label27.TabIndex = 0
+        Me.Label27.Text = "Cheque No."
+        '
+        'Panel5
+        '
+        Me.Panel5.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.Panel5.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Panel5.Controls.Add(Me.Label26)
+        Me.Panel5.Controls.Add(Me.Label25)
+        Me.Panel5.Controls.Add(Me.Label24)
+        Me.Panel5.Controls.Add(Me.Label23)
+        Me.Panel5.Controls.Add(Me.lblCess)
+        Me.Panel5.Controls.Add(Me.Label21)
+        Me.Panel5.Controls.Add(Me.Label19)
+        Me.Panel5.Controls.Add(Me.txtTotal)
+        Me.Panel5.Controls.Add(Me.txtOther)
+        Me.Panel5.Controls.Add(Me.txtPenalty)
+        Me.Panel5.Controls.Add(Me.txtInterest)
+        Me.Panel5.Controls.Add(Me.txtEduCess)
+        Me.Panel5.Controls.Add(Me.txtSurcharge)
+        Me.Panel5.Controls.Add(Me.txtIncomeTax)
+        Me.Panel5.Controls.Add(Me.Label18)
+        Me.Panel5.Controls.Add(Me.Label17)
+        Me.Panel5.Location = New System.Drawing.Point(4, 490)
+        Me.Panel5.Margin = New System.Windows.Forms.Padding(4)
+        Me.Panel5.Name = "Panel5"
+        Me.Panel5.Size = New System.Drawing.Size(453, 274)
+        Me.Panel5.TabIndex = 3
+        '
+        'Label26
+        '
+        Me.Label26.AutoSize = true
+        Me.Label26.BackColor = System.Drawing.Color.Transparent
+        Me.Label26.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.Label26.Location = New System.Drawing.Point(4, 219)
+        Me.Label26.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label26.Name = "Label26"
+        Me.Label26.Size = New System.Drawing.Size(46, 20)
+        Me.Label26.TabIndex = 12
+        Me.Label26.Text = "Total"
+        '
+        'Label25
+        '
+        Me.Label25.AutoSize = true
+        Me.Label25.BackColor = System.Drawing.Color.Transparent
+        Me.Label25.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.Label25.Location = New System.Drawing.Point(4, 190)
+        Me.Label25.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label25.Name = "Label25"
+        Me.Label25.Size = New System.Drawing.Size(60, 20)
+        Me.Label25.TabIndex = 10
+        Me.Label25.Text = "Others"
+        '
+        'Label24
+        '
+        Me.Label24.AutoSize = true
+        Me.Label24.BackColor = System.Drawing.Color.Transparent
+        Me.Label24.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.Label24.Location = New System.Drawing.Point(4, 160)
+        Me.Label24.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label24.Name = "Label24"
+        Me.Label24.Size = New System.Drawing.Size(64, 20)
+        Me.Label24.TabIndex = 8
+        Me.Label24.Text = "Penalty"
+        '
+        'Label23
+        '
+        Me.Label23.AutoSize = true
+        Me.Label23.BackColor = System.Drawing.Color.Transparent
+        Me.Label23.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.Label23.Location = New System.Drawing.Point(4, 130)
+        Me.Label23.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label23.Name = "Label23"
+        Me.Label23.Size = New System.Drawing.Size(65, 20)
+        Me.Label23.TabIndex = 6
+        Me.Label23.Text = "Interest"
+        '
+        'lblCess
+        '
+        Me.lblCess.AutoSize = true
+        Me.lblCess.BackColor = System.Drawing.Color.Transparent
+        Me.lblCess.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.lblCess.Location = New System.Drawing.Point(4, 101)
+        Me.lblCess.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.lblCess.Name = "lblCess"
+        Me.lblCess.Size = New System.Drawing.Size(127, 20)
+        Me.lblCess.TabIndex = 4
+        Me.lblCess.Text = "Education Cess"
+        '
+        'Label21
+        '
+        Me.Label21.AutoSize = true
+        Me.Label21.BackColor = System.Drawing.Color.Transparent
+        Me.Label21.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.Label21.Location = New System.Drawing.Point(4, 71)
+        Me.Label21.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label21.Name = "Label21"
+        Me.Label21.Size = New System.Drawing.Size(86, 20)
+        Me.Label21.TabIndex = 2
+        Me.Label21.Text = "Surcharge"
+        '
+        'Label19
+        '
+        Me.Label19.AutoSize = true
+        Me.Label19.BackColor = System.Drawing.Color.Transparent
+        Me.Label19.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.Label19.Location = New System.Drawing.Point(4, 41)
+        Me.Label19.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label19.Name = "Label19"
+        Me.Label19.Size = New System.Drawing.Size(95, 20)
+        Me.Label19.TabIndex = 0
+        Me.Label19.Text = "Income Tax"
+        '
+        'txtTotal
+        '
+        Me.txtTotal.BackColor = System.Drawing.Color.FromArgb(CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer), CType(CType(224,Byte),Integer))
+        Me.txtTotal.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtTotal.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtTotal.Font = New System.Drawing.Font("Microsoft Sans Serif", 9!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.txtTotal.Location = New System.Drawing.Point(296, 215)
+        Me.txtTotal.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtTotal.Name = "txtTotal"
+        Me.txtTotal.Size = New System.Drawing.Size(153, 24)
+        Me.txtTotal.TabIndex = 13
+        Me.txtTotal.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'txtOther
+        '
+        Me.txtOther.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtOther.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtOther.Font = New System.Drawing.Font("Microsoft Sans Serif", 9!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.txtOther.Location = New System.Drawing.Point(296, 186)
+        Me.txtOther.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtOther.Name = "txtOther"
+        Me.txtOther.Size = New System.Drawing.Size(153, 24)
+        Me.txtOther.TabIndex = 11
+        Me.txtOther.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'txtPenalty
+        '
+        Me.txtPenalty.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtPenalty.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtPenalty.Font = New System.Drawing.Font("Microsoft Sans Serif", 9!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.txtPenalty.Location = New System.Drawing.Point(296, 156)
+        Me.txtPenalty.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtPenalty.Name = "txtPenalty"
+        Me.txtPenalty.Size = New System.Drawing.Size(153, 24)
+        Me.txtPenalty.TabIndex = 9
+        Me.txtPenalty.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'txtInterest
+        '
+        Me.txtInterest.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtInterest.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtInterest.Font = New System.Drawing.Font("Microsoft Sans Serif", 9!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.txtInterest.Location = New System.Drawing.Point(296, 127)
+        Me.txtInterest.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtInterest.Name = "txtInterest"
+        Me.txtInterest.Size = New System.Drawing.Size(153, 24)
+        Me.txtInterest.TabIndex = 7
+        Me.txtInterest.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'txtEduCess
+        '
+        Me.txtEduCess.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtEduCess.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtEduCess.Font = New System.Drawing.Font("Microsoft Sans Serif", 9!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.txtEduCess.Location = New System.Drawing.Point(296, 97)
+        Me.txtEduCess.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtEduCess.Name = "txtEduCess"
+        Me.txtEduCess.Size = New System.Drawing.Size(153, 24)
+        Me.txtEduCess.TabIndex = 5
+        Me.txtEduCess.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'txtSurcharge
+        '
+        Me.txtSurcharge.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtSurcharge.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtSurcharge.Font = New System.Drawing.Font("Microsoft Sans Serif", 9!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.txtSurcharge.Location = New System.Drawing.Point(296, 68)
+        Me.txtSurcharge.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtSurcharge.Name = "txtSurcharge"
+        Me.txtSurcharge.Size = New System.Drawing.Size(153, 24)
+        Me.txtSurcharge.TabIndex = 3
+        Me.txtSurcharge.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'txtIncomeTax
+        '
+        Me.txtIncomeTax.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtIncomeTax.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtIncomeTax.Font = New System.Drawing.Font("Microsoft Sans Serif", 9!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.txtIncomeTax.Location = New System.Drawing.Point(296, 38)
+        Me.txtIncomeTax.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtIncomeTax.Name = "txtIncomeTax"
+        Me.txtIncomeTax.Size = New System.Drawing.Size(153, 24)
+        Me.txtIncomeTax.TabIndex = 1
+        Me.txtIncomeTax.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label18
+        '
+        Me.Label18.AutoSize = true
+        Me.Label18.BackColor = System.Drawing.Color.Transparent
+        Me.Label18.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.Label18.Location = New System.Drawing.Point(324, 11)
+        Me.Label18.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label18.Name = "Label18"
+        Me.Label18.Size = New System.Drawing.Size(72, 20)
+        Me.Label18.TabIndex = 7
+        Me.Label18.Text = "Amount"
+        '
+        'Label17
+        '
+        Me.Label17.AutoSize = true
+        Me.Label17.BackColor = System.Drawing.Color.Transparent
+        Me.Label17.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.Label17.Location = New System.Drawing.Point(5, 11)
+        Me.Label17.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label17.Name = "Label17"
+        Me.Label17.Size = New System.Drawing.Size(169, 20)
+        Me.Label17.TabIndex = 6
+        Me.Label17.Text = "Details of Payment"
+        '
+        'Panel4
+        '
+        Me.Panel4.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.Panel4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Panel4.Controls.Add(Me.radRegularAssmtTax)
+        Me.Panel4.Controls.Add(Me.radSATax)
+        Me.Panel4.Controls.Add(Me.radAdvTax)
+        Me.Panel4.Controls.Add(Me.txtInstallmentNo)
+        Me.Panel4.Controls.Add(Me.Label6)
+        Me.Panel4.Controls.Add(Me.Label7)
+        Me.Panel4.Location = New System.Drawing.Point(4, 418)
+        Me.Panel4.Margin = New System.Windows.Forms.Padding(4)
+        Me.Panel4.Name = "Panel4"
+        Me.Panel4.Size = New System.Drawing.Size(1145, 68)
+        Me.Panel4.TabIndex = 2
+        '
+        'radRegularAssmtTax
+        '
+        Me.radRegularAssmtTax.AutoSize = true
+        Me.radRegularAssmtTax.BackColor = System.Drawing.Color.Transparent
+        Me.radRegularAssmtTax.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.radRegularAssmtTax.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.radRegularAssmtTax.Location = New System.Drawing.Point(755, 38)
+        Me.radRegularAssmtTax.Margin = New System.Windows.Forms.Padding(4)
+        Me.radRegularAssmtTax.Name = "radRegularAssmtTax"
+        Me.radRegularAssmtTax.Size = New System.Drawing.Size(289, 24)
+        Me.radRegularAssmtTax.TabIndex = 4
+        Me.radRegularAssmtTax.TabStop = true
+        Me.radRegularAssmtTax.Text = "Tax on Regular Assessment  (400)"
+        Me.radRegularAssmtTax.UseVisualStyleBackColor = false
+        '
+        'radSATax
+        '
+        Me.radSATax.AutoSize = true
+        Me.radSATax.BackColor = System.Drawing.Color.Transparent
+        Me.radSATax.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.radSATax.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.radSATax.Location = New System.Drawing.Point(463, 38)
+        Me.radSATax.Margin = New System.Windows.Forms.Padding(4)
+        Me.radSATax.Name = "radSATax"
+        Me.radSATax.Size = New System.Drawing.Size(237, 24)
+        Me.radSATax.TabIndex = 3
+        Me.radSATax.TabStop = true
+        Me.radSATax.Text = "Self Assessment Tax  (300)"
+        Me.radSATax.UseVisualStyleBackColor = false
+        '
+        'radAdvTax
+        '
+        Me.radAdvTax.AutoSize = true
+        Me.radAdvTax.BackColor = System.Drawing.Color.Transparent
+        Me.radAdvTax.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.radAdvTax.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.radAdvTax.Location = New System.Drawing.Point(161, 38)
+        Me.radAdvTax.Margin = New System.Windows.Forms.Padding(4)
+        Me.radAdvTax.Name = "radAdvTax"
+        Me.radAdvTax.Size = New System.Drawing.Size(174, 24)
+        Me.radAdvTax.TabIndex = 2
+        Me.radAdvTax.TabStop = true
+        Me.radAdvTax.Text = "Advance Tax  (100)"
+        Me.radAdvTax.UseVisualStyleBackColor = false
+        '
+        'txtInstallmentNo
+        '
+        Me.txtInstallmentNo.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtInstallmentNo.Font = New System.Drawing.Font("Microsoft Sans Serif", 9!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.txtInstallmentNo.Location = New System.Drawing.Point(145, 4)
+        Me.txtInstallmentNo.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtInstallmentNo.Name = "txtInstallmentNo"
+        Me.txtInstallmentNo.Size = New System.Drawing.Size(153, 24)
+        Me.txtInstallmentNo.TabIndex = 1
+        '
+        'Label6
+        '
+        Me.Label6.AutoSize = true
+        Me.Label6.BackColor = System.Drawing.Color.Transparent
+        Me.Label6.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.Label6.Location = New System.Drawing.Point(480, 0)
+        Me.Label6.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(153, 20)
+        Me.Label6.TabIndex = 10
+        Me.Label6.Text = "Type Of Payment"
+        '
+        'Label7
+        '
+        Me.Label7.AutoSize = true
+        Me.Label7.BackColor = System.Drawing.Color.Transparent
+        Me.Label7.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.Label7.Location = New System.Drawing.Point(11, 7)
+        Me.Label7.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(120, 20)
+        Me.Label7.TabIndex = 0
+        Me.Label7.Text = "Installment No."
+        '
+        'Panel3
+        '
+        Me.Panel3.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.Panel3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Panel3.Controls.Add(Me.lblFY)
+        Me.Panel3.Controls.Add(Me.Label1)
+        Me.Panel3.Controls.Add(Me.chkPANBarCode)
+        Me.Panel3.Controls.Add(Me.txtEmail)
+        Me.Panel3.Controls.Add(Me.Label14)
+        Me.Panel3.Controls.Add(Me.txtMobile)
+        Me.Panel3.Controls.Add(Me.Label13)
+        Me.Panel3.Controls.Add(Me.txtPhone)
+        Me.Panel3.Controls.Add(Me.Label12)
+        Me.Panel3.Controls.Add(Me.cboState)
+        Me.Panel3.Controls.Add(Me.txtPin)
+        Me.Panel3.Controls.Add(Me.txtAddress5)
+        Me.Panel3.Controls.Add(Me.txtAddress4)
+        Me.Panel3.Controls.Add(Me.txtAddress3)
+        Me.Panel3.Controls.Add(Me.txtAddress2)
+        Me.Panel3.Controls.Add(Me.txtAddress1)
+        Me.Panel3.Controls.Add(Me.Label11)
+        Me.Panel3.Controls.Add(Me.txtName)
+        Me.Panel3.Controls.Add(Me.cboAY)
+        Me.Panel3.Controls.Add(Me.txtPAN)
+        Me.Panel3.Controls.Add(Me.Label10)
+        Me.Panel3.Controls.Add(Me.Label9)
+        Me.Panel3.Controls.Add(Me.Label8)
+        Me.Panel3.Location = New System.Drawing.Point(4, 198)
+        Me.Panel3.Margin = New System.Windows.Forms.Padding(4)
+        Me.Panel3.Name = "Panel3"
+        Me.Panel3.Size = New System.Drawing.Size(1145, 212)
+        Me.Panel3.TabIndex = 1
+        '
+        'lblFY
+        '
+        Me.lblFY.AutoSize = true
+        Me.lblFY.BackColor = System.Drawing.Color.Transparent
+        Me.lblFY.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.lblFY.Location = New System.Drawing.Point(893, 12)
+        Me.lblFY.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.lblFY.Name = "lblFY"
+        Me.lblFY.Size = New System.Drawing.Size(87, 20)
+        Me.lblFY.TabIndex = 6
+        Me.lblFY.Text = "2014-2015"
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = true
+        Me.Label1.BackColor = System.Drawing.Color.Transparent
+        Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.Label1.Location = New System.Drawing.Point(839, 12)
+        Me.Label1.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(37, 20)
+        Me.Label1.TabIndex = 5
+        Me.Label1.Text = "F.Y."
+        '
+        'chkPANBarCode
+        '
+        Me.chkPANBarCode.AutoSize = true
+        Me.chkPANBarCode.BackColor = System.Drawing.Color.Transparent
+        Me.chkPANBarCode.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.chkPANBarCode.Location = New System.Drawing.Point(457, 12)
+        Me.chkPANBarCode.Margin = New System.Windows.Forms.Padding(4)
+        Me.chkPANBarCode.Name = "chkPANBarCode"
+        Me.chkPANBarCode.Size = New System.Drawing.Size(144, 21)
+        Me.chkPANBarCode.TabIndex = 2
+        Me.chkPANBarCode.Text = "Hide PAN Barcode"
+        Me.chkPANBarCode.UseVisualStyleBackColor = false
+        '
+        'txtEmail
+        '
+        Me.txtEmail.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtEmail.Font = New System.Drawing.Font("Microsoft Sans Serif", 9!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.txtEmail.Location = New System.Drawing.Point(808, 177)
+        Me.txtEmail.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtEmail.Name = "txtEmail"
+        Me.txtEmail.Size = New System.Drawing.Size(317, 24)
+        Me.txtEmail.TabIndex = 22
+        '
+        'Label14
+        '
+        Me.Label14.AutoSize = true
+        Me.Label14.BackColor = System.Drawing.Color.Transparent
+        Me.Label14.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.Label14.Location = New System.Drawing.Point(723, 180)
+        Me.Label14.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label14.Name = "Label14"
+        Me.Label14.Size = New System.Drawing.Size(73, 20)
+        Me.Label14.TabIndex = 21
+        Me.Label14.Text = "Email ID"
+        '
+        'txtMobile
+        '
+        Me.txtMobile.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtMobile.Font = New System.Drawing.Font("Microsoft Sans Serif", 9!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.txtMobile.Location = New System.Drawing.Point(515, 177)
+        Me.txtMobile.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtMobile.Name = "txtMobile"
+        Me.txtMobile.Size = New System.Drawing.Size(185, 24)
+        Me.txtMobile.TabIndex = 20
+        '
+        'Label13
+        '
+        Me.Label13.AutoSize = true
+        Me.Label13.BackColor = System.Drawing.Color.Transparent
+        Me.Label13.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.Label13.Location = New System.Drawing.Point(453, 181)
+        Me.Label13.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label13.Name = "Label13"
+        Me.Label13.Size = New System.Drawing.Size(58, 20)
+        Me.Label13.TabIndex = 19
+        Me.Label13.Text = "Mobile"
+        '
+        'txtPhone
+        '
+        Me.txtPhone.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtPhone.Font = New System.Drawing.Font("Microsoft Sans Serif", 9!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.txtPhone.Location = New System.Drawing.Point(296, 178)
+        Me.txtPhone.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtPhone.Name = "txtPhone"
+        Me.txtPhone.Size = New System.Drawing.Size(153, 24)
+        Me.txtPhone.TabIndex = 18
+        '
+        'Label12
+        '
+        Me.Label12.AutoSize = true
+        Me.Label12.BackColor = System.Drawing.Color.Transparent
+        Me.Label12.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.Label12.Location = New System.Drawing.Point(8, 182)
+        Me.Label12.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label12.Name = "Label12"
+        Me.Label12.Size = New System.Drawing.Size(150, 20)
+        Me.Label12.TabIndex = 17
+        Me.Label12.Text = "Telephone Number"
+        '
+        'cboState
+        '
+        Me.cboState.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboState.Font = New System.Drawing.Font("Microsoft Sans Serif", 9!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.cboState.FormattingEnabled = true
+        Me.cboState.Items.AddRange(New Object() {" AndAMAN AND NICOBAR ISLANDS", " AndHRA PRADESH", "ARUNACHAL PRADESH", "ASSAM", "BIHAR", "CHANDIGARH", "DADRA AND NAGAR HAVELI", "DAMAN AND DIU", "DELHI", "GOA", "GUJARAT", "HARYANA", "HIMACHAL PRADESH", "JAMMU AND KASHMIR", "KARNATAKA", "KERALA", "LADAKH", "LAKHSWADEEP", "MADHYA PRADESH", "MAHARASHTRA", "MANIPUR", "MEGHALAYA", "MIZORAM", "NAGALAND", "ORISSA", "PONDICHERRY", "PUNJAB", "RAJASTHAN", "SIKKIM", "TAMILNADU", "TELANGANA", "TRIPURA", "UTTAR PRADESH", "WEST BENGAL", "CHHATISHGARH", "UTTARANCHAL", "JHARKHAND", "ODISHA"})
+        Me.cboState.Location = New System.Drawing.Point(888, 145)
+        Me.cboState.Margin = New System.Windows.Forms.Padding(4)
+        Me.cboState.Name = "cboState"
+        Me.cboState.Size = New System.Drawing.Size(236, 26)
+        Me.cboState.TabIndex = 16
+        '
+        'txtPin
+        '
+        Me.txtPin.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtPin.Font = New System.Drawing.Font("Microsoft Sans Serif", 9!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.txtPin.Location = New System.Drawing.Point(727, 145)
+        Me.txtPin.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtPin.Name = "txtPin"
+        Me.txtPin.Size = New System.Drawing.Size(153, 24)
+        Me.txtPin.TabIndex = 15
+        '
+        'txtAddress5
+        '
+        Me.txtAddress5.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtAddress5.Font = New System.Drawing.Font("Microsoft Sans Serif", 9!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.txtAddress5.Location = New System.Drawing.Point(296, 145)
+        Me.txtAddress5.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtAddress5.Name = "txtAddress5"
+        Me.txtAddress5.Size = New System.Drawing.Size(403, 24)
+        Me.txtAddress5.TabIndex = 14
+        '
+        'txtAddress4
+        '
+        Me.txtAddress4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtAddress4.Font = New System.Drawing.Font("Microsoft Sans Serif", 9!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.txtAddress4.Location = New System.Drawing.Point(727, 112)
+        Me.txtAddress4.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtAddress4.Name = "txtAddress4"
+        Me.txtAddress4.Size = New System.Drawing.Size(398, 24)
+        Me.txtAddress4.TabIndex = 13
+        '
+        'txtAddress3
+        '
+        Me.txtAddress3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtAddress3.Font = New System.Drawing.Font("Microsoft Sans Serif", 9!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.txtAddress3.Location = New System.Drawing.Point(296, 112)
+        Me.txtAddress3.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtAddress3.Name = "txtAddress3"
+        Me.txtAddress3.Size = New System.Drawing.Size(403, 24)
+        Me.txtAddress3.TabIndex = 12
+        '
+        'txtAddress2
+        '
+        Me.txtAddress2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtAddress2.Font = New System.Drawing.Font("Microsoft Sans Serif", 9!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.txtAddress2.Location = New System.Drawing.Point(727, 79)
+        Me.txtAddress2.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtAddress2.Name = "txtAddress2"
+        Me.txtAddress2.Size = New System.Drawing.Size(398, 24)
+        Me.txtAddress2.TabIndex = 11
+        '
+        'txtAddress1
+        '
+        Me.txtAddress1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtAddress1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.txtAddress1.Location = New System.Drawing.Point(296, 79)
+        Me.txtAddress1.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtAddress1.Name = "txtAddress1"
+        Me.txtAddress1.Size = New System.Drawing.Size(403, 24)
+        Me.txtAddress1.TabIndex = 10
+        '
+        'Label11
+        '
+        Me.Label11.AutoSize = true
+        Me.Label11.BackColor = System.Drawing.Color.Transparent
+        Me.Label11.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.Label11.Location = New System.Drawing.Point(8, 82)
+        Me.Label11.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label11.Name = "Label11"
+        Me.Label11.Size = New System.Drawing.Size(71, 20)
+        Me.Label11.TabIndex = 9
+        Me.Label11.Text = "Address"
+        '
+        'txtName
+        '
+        Me.txtName.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtName.Font = New System.Drawing.Font("Microsoft Sans Serif", 9!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.txtName.Location = New System.Drawing.Point(296, 46)
+        Me.txtName.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtName.Name = "txtName"
+        Me.txtName.Size = New System.Drawing.Size(830, 24)
+        Me.txtName.TabIndex = 8
+        '
+        'cboAY
+        '
+        Me.cboAY.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboAY.Font = New System.Drawing.Font("Microsoft Sans Serif", 9!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.cboAY.FormattingEnabled = true
+        Me.cboAY.Location = New System.Drawing.Point(676, 9)
+        Me.cboAY.Margin = New System.Windows.Forms.Padding(4)
+        Me.cboAY.Name = "cboAY"
+        Me.cboAY.Size = New System.Drawing.Size(153, 26)
+        Me.cboAY.TabIndex = 4
+        '
+        'txtPAN
+        '
+        Me.txtPAN.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtPAN.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtPAN.Font = New System.Drawing.Font("Microsoft Sans Serif", 9!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.txtPAN.Location = New System.Drawing.Point(296, 14)
+        Me.txtPAN.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtPAN.Name = "txtPAN"
+        Me.txtPAN.Size = New System.Drawing.Size(153, 24)
+        Me.txtPAN.TabIndex = 1
+        '
+        'Label10
+        '
+        Me.Label10.AutoSize = true
+        Me.Label10.BackColor = System.Drawing.Color.Transparent
+        Me.Label10.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.Label10.Location = New System.Drawing.Point(8, 49)
+        Me.Label10.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label10.Name = "Label10"
+        Me.Label10.Size = New System.Drawing.Size(85, 20)
+        Me.Label10.TabIndex = 7
+        Me.Label10.Text = "Full Name"
+        '
+        'Label9
+        '
+        Me.Label9.AutoSize = true
+        Me.Label9.BackColor = System.Drawing.Color.Transparent
+        Me.Label9.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.Label9.Location = New System.Drawing.Point(625, 12)
+        Me.Label9.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label9.Name = "Label9"
+        Me.Label9.Size = New System.Drawing.Size(38, 20)
+        Me.Label9.TabIndex = 3
+        Me.Label9.Text = "A.Y."
+        '
+        'Label8
+        '
+        Me.Label8.AutoSize = true
+        Me.Label8.BackColor = System.Drawing.Color.Transparent
+        Me.Label8.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.Label8.Location = New System.Drawing.Point(8, 16)
+        Me.Label8.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label8.Name = "Label8"
+        Me.Label8.Size = New System.Drawing.Size(249, 20)
+        Me.Label8.TabIndex = 0
+        Me.Label8.Text = "Permanent Account No. (P.A.N.)"
+        '
+        'Panel2
+        '
+        Me.Panel2.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.Panel2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Panel2.Controls.Add(Me.radGiftTax)
+        Me.Panel2.Controls.Add(Me.radWealthTax)
+        Me.Panel2.Controls.Add(Me.Label3)
+        Me.Panel2.Controls.Add(Me.radEstateDuty)
+        Me.Panel2.Controls.Add(Me.cboChallanList)
+        Me.Panel2.Controls.Add(Me.radSecTranTax)
+        Me.Panel2.Controls.Add(Me.btnPrintCheque)
+        Me.Panel2.Controls.Add(Me.radExpenditureTax)
+        Me.Panel2.Controls.Add(Me.GroupBox1)
+        Me.Panel2.Controls.Add(Me.lblAssesseeNo)
+        Me.Panel2.Controls.Add(Me.lblChallanID)
+        Me.Panel2.Controls.Add(Me.radInterestTax)
+        Me.Panel2.Controls.Add(Me.radHotelTax)
+        Me.Panel2.Controls.Add(Me.Label5)
+        Me.Panel2.Controls.Add(Me.Label4)
+        Me.Panel2.Controls.Add(Me.Label2)
+        Me.Panel2.Location = New System.Drawing.Point(4, 47)
+        Me.Panel2.Margin = New System.Windows.Forms.Padding(4)
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.Size = New System.Drawing.Size(1146, 150)
+        Me.Panel2.TabIndex = 0
+        '
+        'radGiftTax
+        '
+        Me.radGiftTax.AutoSize = true
+        Me.radGiftTax.BackColor = System.Drawing.Color.Transparent
+        Me.radGiftTax.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.radGiftTax.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.radGiftTax.Location = New System.Drawing.Point(761, 94)
+        Me.radGiftTax.Margin = New System.Windows.Forms.Padding(4)
+        Me.radGiftTax.Name = "radGiftTax"
+        Me.radGiftTax.Size = New System.Drawing.Size(161, 24)
+        Me.radGiftTax.TabIndex = 6
+        Me.radGiftTax.TabStop = true
+        Me.radGiftTax.Text = "(0033)  GIFT TAX"
+        Me.radGiftTax.UseVisualStyleBackColor = false
+        '
+        'radWealthTax
+        '
+        Me.radWealthTax.AutoSize = true
+        Me.radWealthTax.BackColor = System.Drawing.Color.Transparent
+        Me.radWealthTax.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.radWealthTax.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.radWealthTax.Location = New System.Drawing.Point(761, 66)
+        Me.radWealthTax.Margin = New System.Windows.Forms.Padding(4)
+        Me.radWealthTax.Name = "radWealthTax"
+        Me.radWealthTax.Size = New System.Drawing.Size(195, 24)
+        Me.radWealthTax.TabIndex = 5
+        Me.radWealthTax.TabStop = true
+        Me.radWealthTax.Text = "(0032)  WEALTH TAX"
+        Me.radWealthTax.UseVisualStyleBackColor = false
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = true
+        Me.Label3.BackColor = System.Drawing.Color.Transparent
+        Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.Label3.Location = New System.Drawing.Point(4, 5)
+        Me.Label3.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(168, 20)
+        Me.Label3.TabIndex = 8
+        Me.Label3.Text = "Saved List of Challan"
+        '
+        'radEstateDuty
+        '
+        Me.radEstateDuty.AutoSize = true
+        Me.radEstateDuty.BackColor = System.Drawing.Color.Transparent
+        Me.radEstateDuty.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.radEstateDuty.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.radEstateDuty.Location = New System.Drawing.Point(761, 39)
+        Me.radEstateDuty.Margin = New System.Windows.Forms.Padding(4)
+        Me.radEstateDuty.Name = "radEstateDuty"
+        Me.radEstateDuty.Size = New System.Drawing.Size(201, 24)
+        Me.radEstateDuty.TabIndex = 4
+        Me.radEstateDuty.TabStop = true
+        Me.radEstateDuty.Text = "(0031)  ESTATE DUTY"
+        Me.radEstateDuty.UseVisualStyleBackColor = false
+        '
+        'cboChallanList
+        '
+        Me.cboChallanList.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboChallanList.DropDownWidth = 600
+        Me.cboChallanList.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.cboChallanList.FormattingEnabled = true
+        Me.cboChallanList.Location = New System.Drawing.Point(4, 28)
+        Me.cboChallanList.Margin = New System.Windows.Forms.Padding(4)
+        Me.cboChallanList.Name = "cboChallanList"
+        Me.cboChallanList.Size = New System.Drawing.Size(545, 28)
+        Me.cboChallanList.TabIndex = 9
+        '
+        'radSecTranTax
+        '
+        Me.radSecTranTax.AutoSize = true
+        Me.radSecTranTax.BackColor = System.Drawing.Color.Transparent
+        Me.radSecTranTax.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.radSecTranTax.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.radSecTranTax.Location = New System.Drawing.Point(763, 119)
+        Me.radSecTranTax.Margin = New System.Windows.Forms.Padding(4)
+        Me.radSecTranTax.Name = "radSecTranTax"
+        Me.radSecTranTax.Size = New System.Drawing.Size(340, 24)
+        Me.radSecTranTax.TabIndex = 3
+        Me.radSecTranTax.TabStop = true
+        Me.radSecTranTax.Text = "(0034) SECURITIES TRANSACTION TAX"
+        Me.radSecTranTax.UseVisualStyleBackColor = false
+        '
+        'btnPrintCheque
+        '
+        Me.btnPrintCheque.BackColor = System.Drawing.Color.Transparent
+        Me.btnPrintCheque.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.btnPrintCheque.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnPrintCheque.Location = new System.Drawing.Point(1003, 82)
+        Me.btnPrintCheque.Margin = new System.Windows.Forms.Padding(4)
+        Me.btnPrintCheque.Name = "btnPrintCheque"
+        Me.btnPrintCheque.Size = New System.Drawing.Size(105, 33)
+        Me.btnPrintCheque.TabIndex = 5
+        Me.btnPrintCheque.Text = "Print Cheque"
+        Me.btnPrintCheque.UseVisualStyleBackColor = false
+        Me.btnPrintCheque.Visible = false
+        '
+        'radExpenditureTax
+        '
+        Me.radExpenditureTax.AutoSize = true
+        Me.radExpenditureTax.BackColor = System.Drawing.Color.Transparent
+        Me.radExpenditureTax.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.radExpenditureTax.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.radExpenditureTax.Location = New System.Drawing.Point(308, 121)
+        Me.radExpenditureTax.Margin = New System.Windows.Forms.Padding(4)
+        Me.radExpenditureTax.Name = "radExpenditureTax"
+        Me.radExpenditureTax.Size = New System.Drawing.Size(306, 24)
+        Me.radExpenditureTax.TabIndex = 2
+        Me.radExpenditureTax.TabStop = true
+        Me.radExpenditureTax.Text = "(0028)  EXPENDITURE/OTHER TAX"
+        Me.radExpenditureTax.UseVisualStyleBackColor = false
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.BackColor = System.Drawing.Color.Transparent
+        Me.GroupBox1.Controls.Add(Me.txtTop)
+        Me.GroupBox1.Controls.Add(Me.txtLeft)
+        Me.GroupBox1.Controls.Add(Me.Label37)
+        Me.GroupBox1.Controls.Add(Me.Label36)
+        Me.GroupBox1.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.GroupBox1.Location = New System.Drawing.Point(983, -4)
+        Me.GroupBox1.Margin = New System.Windows.Forms.Padding(4)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Padding = New System.Windows.Forms.Padding(4)
+        Me.GroupBox1.Size = New System.Drawing.Size(157, 86)
+        Me.GroupBox1.TabIndex = 11
+        Me.GroupBox1.TabStop = false
+        Me.GroupBox1.Text = "Margin (in mm)"
+        '
+        'txtTop
+        '
+        Me.txtTop.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtTop.Font = New System.Drawing.Font("Microsoft Sans Serif", 9!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.txtTop.Location = New System.Drawing.Point(55, 53)
+        Me.txtTop.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtTop.Name = "txtTop"
+        Me.txtTop.Size = New System.Drawing.Size(54, 24)
+        Me.txtTop.TabIndex = 23
+        '
+        'txtLeft
+        '
+        Me.txtLeft.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtLeft.Font = New System.Drawing.Font("Microsoft Sans Serif", 9!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.txtLeft.Location = New System.Drawing.Point(55, 23)
+        Me.txtLeft.Margin = New System.Windows.Forms.Padding(4)
+        Me.txtLeft.Name = "txtLeft"
+        Me.txtLeft.Size = New System.Drawing.Size(54, 24)
+        Me.txtLeft.TabIndex = 22
+        '
+        'Label37
+        '
+        Me.Label37.AutoSize = true
+        Me.Label37.Location = New System.Drawing.Point(8, 55)
+        Me.Label37.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label37.Name = "Label37"
+        Me.Label37.Size = New System.Drawing.Size(37, 20)
+        Me.Label37.TabIndex = 11
+        Me.Label37.Text = "Top"
+        '
+        'Label36
+        '
+        Me.Label36.AutoSize = true
+        Me.Label36.Location = New System.Drawing.Point(8, 27)
+        Me.Label36.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label36.Name = "Label36"
+        Me.Label36.Size = New System.Drawing.Size(38, 20)
+        Me.Label36.TabIndex = 10
+        Me.Label36.Text = "Left"
+        '
+        'lblAssesseeNo
+        '
+        Me.lblAssesseeNo.AutoSize = true
+        Me.lblAssesseeNo.Location = New System.Drawing.Point(860, 2)
+        Me.lblAssesseeNo.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.lblAssesseeNo.Name = "lblAssesseeNo"
+        Me.lblAssesseeNo.Size = New System.Drawing.Size(72, 17)
+        Me.lblAssesseeNo.TabIndex = 10
+        Me.lblAssesseeNo.Text = "Challan ID"
+        Me.lblAssesseeNo.Visible = false
+        '
+        'lblChallanID
+        '
+        Me.lblChallanID.AutoSize = true
+        Me.lblChallanID.Location = New System.Drawing.Point(751, 1)
+        Me.lblChallanID.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.lblChallanID.Name = "lblChallanID"
+        Me.lblChallanID.Size = New System.Drawing.Size(72, 17)
+        Me.lblChallanID.TabIndex = 9
+        Me.lblChallanID.Text = "Challan ID"
+        Me.lblChallanID.Visible = false
+        '
+        'radInterestTax
+        '
+        Me.radInterestTax.AutoSize = true
+        Me.radInterestTax.BackColor = System.Drawing.Color.Transparent
+        Me.radInterestTax.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.radInterestTax.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.radInterestTax.Location = New System.Drawing.Point(308, 94)
+        Me.radInterestTax.Margin = New System.Windows.Forms.Padding(4)
+        Me.radInterestTax.Name = "radInterestTax"
+        Me.radInterestTax.Size = New System.Drawing.Size(205, 24)
+        Me.radInterestTax.TabIndex = 1
+        Me.radInterestTax.TabStop = true
+        Me.radInterestTax.Text = "(0024)  INTEREST TAX"
+        Me.radInterestTax.UseVisualStyleBackColor = false
+        '
+        'radHotelTax
+        '
+        Me.radHotelTax.AutoSize = true
+        Me.radHotelTax.BackColor = System.Drawing.Color.Transparent
+        Me.radHotelTax.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.radHotelTax.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.radHotelTax.Location = New System.Drawing.Point(308, 66)
+        Me.radHotelTax.Margin = New System.Windows.Forms.Padding(4)
+        Me.radHotelTax.Name = "radHotelTax"
+        Me.radHotelTax.Size = New System.Drawing.Size(268, 24)
+        Me.radHotelTax.TabIndex = 0
+        Me.radHotelTax.TabStop = true
+        Me.radHotelTax.Text = "(0023)  HOTEL RECEIPTS TAX"
+        Me.radHotelTax.UseVisualStyleBackColor = false
+        '
+        'Label5
+        '
+        Me.Label5.AutoSize = true
+        Me.Label5.BackColor = System.Drawing.Color.Transparent
+        Me.Label5.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.Label5.Location = New System.Drawing.Point(716, 16)
+        Me.Label5.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(94, 20)
+        Me.Label5.TabIndex = 5
+        Me.Label5.Text = "(Tick One)*"
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = true
+        Me.Label4.BackColor = System.Drawing.Color.Transparent
+        Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.Label4.Location = New System.Drawing.Point(557, 16)
+        Me.Label4.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(132, 20)
+        Me.Label4.TabIndex = 4
+        Me.Label4.Text = "Tax Applicable"
+        '
+        'Label2
+        '
+        Me.Label2.BackColor = System.Drawing.Color.White
+        Me.Label2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.Label2.Location = New System.Drawing.Point(11, 79)
+        Me.Label2.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(149, 65)
+        Me.Label2.TabIndex = 2
+        Me.Label2.Text = "CHALLAN NO.  ITNS 282"
+        Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'Panel8
+        '
+        Me.Panel8.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.Panel8.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Panel8.Controls.Add(Me.btnEPaymentChrome)
+        Me.Panel8.Controls.Add(Me.btnEPaymentWeb)
+        Me.Panel8.Controls.Add(Me.btnClose)
+        Me.Panel8.Controls.Add(Me.btnEPayment)
+        Me.Panel8.Controls.Add(Me.btnDelete)
+        Me.Panel8.Controls.Add(Me.btnPrint)
+        Me.Panel8.Controls.Add(Me.btnPreview)
+        Me.Panel8.Controls.Add(Me.btnSave)
+        Me.Panel8.Controls.Add(Me.btnNew)
+        Me.Panel8.Location = New System.Drawing.Point(4, 4)
+        Me.Panel8.Margin = New System.Windows.Forms.Padding(4)
+        Me.Panel8.Name = "Panel8"
+        Me.Panel8.Size = New System.Drawing.Size(1146, 40)
+        Me.Panel8.TabIndex = 6
+        '
+        'btnEPaymentChrome
+        '
+        Me.btnEPaymentChrome.BackColor = System.Drawing.Color.Transparent
+        Me.btnEPaymentChrome.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.btnEPaymentChrome.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnEPaymentChrome.Location = new System.Drawing.Point(920, 4)
+        Me.btnEPaymentChrome.Margin = new System.Windows.Forms.Padding(4)
+        Me.btnEPaymentChrome.Name = "btnEPaymentChrome"
+        Me.btnEPaymentChrome.Size = New System.Drawing.Size(152, 33)
+        Me.btnEPaymentChrome.TabIndex = 12
+        Me.btnEPaymentChrome.Text = "e-Payment-Chrome"
+        Me.btnEPaymentChrome.UseVisualStyleBackColor = false
+        '
+        'btnEPaymentWeb
+        '
+        Me.btnEPaymentWeb.BackColor = System.Drawing.Color.Transparent
+        Me.btnEPaymentWeb.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.btnEPaymentWeb.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnEPaymentWeb.Location = new System.Drawing.Point(745, 4)
+        Me.btnEPaymentWeb.Margin = new System.Windows.Forms.Padding(4)
+        Me.btnEPaymentWeb.Name = "btnEPaymentWeb"
+        Me.btnEPaymentWeb.Size = New System.Drawing.Size(173, 33)
+        Me.btnEPaymentWeb.TabIndex = 11
+        Me.btnEPaymentWeb.Text = "e-Payment Webbrowser"
+        Me.btnEPaymentWeb.UseVisualStyleBackColor = false
+        '
+        'btnClose
+        '
+        Me.btnClose.BackColor = System.Drawing.Color.Transparent
+        Me.btnClose.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.btnClose.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnClose.Location = new System.Drawing.Point(1073, 4)
+        Me.btnClose.Margin = new System.Windows.Forms.Padding(4)
+        Me.btnClose.Name = "btnClose"
+        Me.btnClose.Size = New System.Drawing.Size(65, 33)
+        Me.btnClose.TabIndex = 7
+        Me.btnClose.Text = "&Close"
+        Me.btnClose.UseVisualStyleBackColor = false
+        '
+        'btnEPayment
+        '
+        Me.btnEPayment.BackColor = System.Drawing.Color.Transparent
+        Me.btnEPayment.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.btnEPayment.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnEPayment.Location = new System.Drawing.Point(637, 4)
+        Me.btnEPayment.Margin = new System.Windows.Forms.Padding(4)
+        Me.btnEPayment.Name = "btnEPayment"
+        Me.btnEPayment.Size = New System.Drawing.Size(107, 33)
+        Me.btnEPayment.TabIndex = 6
+        Me.btnEPayment.Text = "e-Payment-IE"
+        Me.btnEPayment.UseVisualStyleBackColor = false
+        '
+        'btnDelete
+        '
+        Me.btnDelete.BackColor = System.Drawing.Color.Transparent
+        Me.btnDelete.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.btnDelete.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnDelete.Location = new System.Drawing.Point(572, 4)
+        Me.btnDelete.Margin = new System.Windows.Forms.Padding(4)
+        Me.btnDelete.Name = "btnDelete"
+        Me.btnDelete.Size = New System.Drawing.Size(64, 33)
+        Me.btnDelete.TabIndex = 4
+        Me.btnDelete.Text = "&Delete"
+        Me.btnDelete.UseVisualStyleBackColor = false
+        '
+        'btnPrint
+        '
+        Me.btnPrint.BackColor = System.Drawing.Color.Transparent
+        Me.btnPrint.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.btnPrint.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnPrint.Location = new System.Drawing.Point(520, 4)
+        Me.btnPrint.Margin = new System.Windows.Forms.Padding(4)
+        Me.btnPrint.Name = "btnPrint"
+        Me.btnPrint.Size = New System.Drawing.Size(51, 33)
+        Me.btnPrint.TabIndex = 3
+        Me.btnPrint.Text = "&Print"
+        Me.btnPrint.UseVisualStyleBackColor = false
+        '
+        'btnPreview
+        '
+        Me.btnPreview.BackColor = System.Drawing.Color.Transparent
+        Me.btnPreview.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.btnPreview.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnPreview.Location = new System.Drawing.Point(445, 4)
+        Me.btnPreview.Margin = new System.Windows.Forms.Padding(4)
+        Me.btnPreview.Name = "btnPreview"
+        Me.btnPreview.Size = New System.Drawing.Size(73, 33)
+        Me.btnPreview.TabIndex = 2
+        Me.btnPreview.Text = "Pre&view"
+        Me.btnPreview.UseVisualStyleBackColor = false
+        '
+        'btnSave
+        '
+        Me.btnSave.BackColor = System.Drawing.Color.Transparent
+        Me.btnSave.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.btnSave.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnSave.Location = new System.Drawing.Point(385, 4)
+        Me.btnSave.Margin = new System.Windows.Forms.Padding(4)
+        Me.btnSave.Name = "btnSave"
+        Me.btnSave.Size = New System.Drawing.Size(59, 33)
+        Me.btnSave.TabIndex = 1
+        Me.btnSave.Text = "&Save"
+        Me.btnSave.UseVisualStyleBackColor = false
+        '
+        'btnNew
+        '
+        Me.btnNew.BackColor = System.Drawing.Color.Transparent
+        Me.btnNew.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.btnNew.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnNew.Location = new System.Drawing.Point(331, 4)
+        Me.btnNew.Margin = new System.Windows.Forms.Padding(4)
+        Me.btnNew.Name = "btnNew"
+        Me.btnNew.Size = New System.Drawing.Size(53, 33)
+        Me.btnNew.TabIndex = 0
+        Me.btnNew.Text = "&New"
+        Me.btnNew.UseVisualStyleBackColor = false
+        '
+        'frmChallan282
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(8!, 16!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScroll = true
+        Me.ClientSize = New System.Drawing.Size(1589, 828)
+        Me.Controls.Add(Me.Panel1)
+        Me.Icon = CType(resources.GetObject("$this.Icon"),System.Drawing.Icon)
+        Me.Margin = New System.Windows.Forms.Padding(4)
+        Me.Name = "frmChallan282"
+        Me.Text = "Challan 282"
+        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
+        Me.Panel1.ResumeLayout(false)
+        Me.Panel7.ResumeLayout(false)
+        Me.Panel7.PerformLayout
+        Me.Panel6.ResumeLayout(false)
+        Me.Panel6.PerformLayout
+        Me.Panel5.ResumeLayout(false)
+        Me.Panel5.PerformLayout
+        Me.Panel4.ResumeLayout(false)
+        Me.Panel4.PerformLayout
+        Me.Panel3.ResumeLayout(false)
+        Me.Panel3.PerformLayout
+        Me.Panel2.ResumeLayout(false)
+        Me.Panel2.PerformLayout
+        Me.GroupBox1.ResumeLayout(false)
+        Me.GroupBox1.PerformLayout
+        Me.Panel8.ResumeLayout(false)
+        Me.ResumeLayout(false)
+
+End Sub
+#End Region 
+
+End Class

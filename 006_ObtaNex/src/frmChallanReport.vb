@@ -1,0 +1,251 @@
+Imports FarPoint.Win.Spread
+Imports FarPoint.Win.Spread.CellType
+''' <summary>
+''' Lists each challan for one deductor with the amount used by deductions and the balance left.
+''' Rows with a balance are painted green.
+''' </summary>
+Public Class frmChallanReport
+
+    Private Sub btnViewData_Click(sender As Object, e As EventArgs) Handles btnViewData.Click
+        If cboTY.Text = "" Or cboReturnType.Text = "" Or cboQuater.Text = "" Or cboForm.Text = "" Then
+            ShowErrorMessage("Please Select option from dropdown list")
+            Exit Sub
+        End If
+        Dim strSqll As String
+        Dim strTable26QChallan As String
+        Dim strTable26QTDS As String
+        Dim strTable24QChallan As String
+        Dim strTable24QTDS As String
+        Dim strTable27QChallan As String
+        Dim strTable27QTDS As String
+        Dim strTable27EQChallan As String
+        Dim strTable27EQTDS As String
+        ' The financial year is part of the table name, so a year like 2023-24 becomes 2023_24,
+        ' giving for example TDS_Form24QChallan_2023_24_Q1.
+        Dim strSearch As String = cboTY.Text.Replace("-", "_")
+        ' Return type goes inside a quoted MySQL literal, so backslashes and single quotes are
+        ' doubled first.
+        Dim strReturnType As String = cboReturnType.Text.Replace("\", "\\").Replace("'", "''")
+
+        If cboForm.Text = "24Q" Then
+            strTable24QChallan = "TDS_Form24QChallan_" & strSearch & "_" & cboQuater.Text
+            strTable24QTDS = "TDS_Form24QTDS_" & strSearch & "_" & cboQuater.Text
+
+            ' Both the challan table and the deduction table must exist, because the query joins
+            ' the two.
+            If CheckTableExist(strTable24QChallan) = True And CheckTableExist(strTable24QTDS) = True Then
+                ' For 24Q the balance is TDS + Surcharge + EduCess minus the deductions booked
+                ' against the challan. Interest, fees and penalty are left out. The LEFT JOIN
+                ' keeps challans with no deductions, and COALESCE makes their utilized amount 0.
+                ' For example, 10000 + 0 + 400 with 9000 used leaves 1400.
+                strSqll = "SELECT 
+    C.SrNo, 
+    (C.TDS + C.Surcharge + C.EduCess) AS TDSAmount, 
+    C.Interest, 
+    C.Fees, 
+    C.Penalty, 
+    C.TotalTaxDeposited AS ChallanAmount, 
+    C.Mode, 
+    C.BSRCode, 
+    C.ChallanNo, 
+    C.DateOfDeposit, 
+    C.MinorHead, 
+    COALESCE(T.UtilizedAmount,0) AS UtilizedAmount, 
+    ((C.TDS + C.Surcharge + C.EduCess) - COALESCE(T.UtilizedAmount,0)) AS BalanceAmount
+FROM " & strTable24QChallan & " C
+LEFT JOIN (
+    SELECT ChallanNo, 
+           SUM(TotalTDSDeposited) AS UtilizedAmount
+    FROM " & strTable24QTDS & "
+    WHERE AssesseeNo = " & lnAssesseeNo & " 
+      AND ReturnType = '" & strReturnType & "'
+    GROUP BY ChallanNo
+) T ON C.SrNo = T.ChallanNo
+WHERE C.AssesseeNo = " & lnAssesseeNo & "  AND C.ReturnType = '" & strReturnType & "'
+ORDER BY C.DateOfDeposit"
+            Else
+                ShowErrorMessage("Form 24Q Table not found for selected quater.")
+            End If
+        End If
+
+        If cboForm.Text = "26Q" Then
+            strTable26QChallan = "TDS_Form26QChallan_" & strSearch & "_" & cboQuater.Text
+            strTable26QTDS = "TDS_Form26QTDS_" & strSearch & "_" & cboQuater.Text
+
+            If CheckTableExist(strTable26QChallan) = True And CheckTableExist(strTable26QTDS) = True Then
+                ' For 26Q only the TDS column counts toward the balance, and deductions link to
+                ' the challan by ChallanRowNo.
+                strSqll = "SELECT 
+    C.SrNo, 
+    C.TDS, 
+    C.Interest, 
+    C.Fees, 
+    C.Other, 
+    C.TotalTaxDeposited AS ChallanAmount, 
+    C.ModeOfDeposit, 
+    C.BankBranchCodeReceiptNo AS BSRCode, 
+    C.ChallanDDOSNo AS ChallanNo, 
+    C.DateOfChallan, 
+    C.MinorHead, 
+    COALESCE(T.UtilizedAmount,0) AS UtilizedAmount, 
+    C.TDS - COALESCE(T.UtilizedAmount,0) AS BalanceAmount
+FROM " & strTable26QChallan & " C
+LEFT JOIN (
+   SELECT ChallanRowNo, 
+          SUM(TotalTaxDeposited) AS UtilizedAmount
+   FROM " & strTable26QTDS & "
+  WHERE AssesseeNo = " & lnAssesseeNo & "
+    AND ReturnType = '" & strReturnType & "'
+   GROUP BY ChallanRowNo
+) T ON C.SrNo = T.ChallanRowNo
+WHERE C.AssesseeNo = " & lnAssesseeNo & "  AND C.ReturnType = '" & strReturnType & "'
+ ORDER BY C.DateOfChallan"
+            Else
+                ShowErrorMessage("Form 26Q Table not found for selected quater.")
+            End If
+        End If
+
+        If cboForm.Text = "27EQ" Then
+            strTable27EQChallan = "TDS_Form27EQChallan_" & strSearch & "_" & cboQuater.Text
+            strTable27EQTDS = "TDS_Form27EQTCS_" & strSearch & "_" & cboQuater.Text
+
+            If CheckTableExist(strTable27EQChallan) = True And CheckTableExist(strTable27EQTDS) = True Then
+                ' 27EQ collects tax, so the balance is taken from TCS and the deduction table is
+                ' named ...TCS_.
+                strSqll = "SELECT 
+    C.SrNo, 
+    C.TCS, 
+    C.Interest, 
+    C.Fees, 
+    C.Other, 
+    C.TotalTaxDeposited AS ChallanAmount, 
+    C.ModeOfDeposit, 
+    C.BankBranchCode AS BSRCode, 
+    C.ChallanNo AS ChallanNo, 
+    C.DateOfChallan, 
+    C.MinorHead, 
+    COALESCE(T.UtilizedAmount,0) AS UtilizedAmount, 
+    C.TCS - COALESCE(T.UtilizedAmount,0) AS BalanceAmount
+FROM " & strTable27EQChallan & " C
+LEFT JOIN (
+   SELECT ChallanRowNo, 
+          SUM(TotalTaxDeposited) AS UtilizedAmount
+   FROM " & strTable27EQTDS & "
+   WHERE AssesseeNo = " & lnAssesseeNo & " 
+    AND ReturnType = '" & strReturnType & "'
+   GROUP BY ChallanRowNo
+) T ON C.SrNo = T.ChallanRowNo
+WHERE C.AssesseeNo = " & lnAssesseeNo & "  AND C.ReturnType = '" & strReturnType & "'
+ORDER BY C.DateOfChallan"
+            Else
+                ShowErrorMessage("Form 27EQ Table not found for selected quater.")
+            End If
+        End If
+
+        If cboForm.Text = "27Q" Then
+            strTable27QChallan = "TDS_Form27QChallan_" & strSearch & "_" & cboQuater.Text
+            strTable27QTDS = "TDS_Form27QTDS_" & strSearch & "_" & cboQuater.Text
+
+            If CheckTableExist(strTable27QChallan) = True And CheckTableExist(strTable27QTDS) = True Then
+                strSqll = "SELECT 
+    C.SrNo, 
+    C.TDS, 
+    C.Interest, 
+    C.Fees, 
+    C.Other, 
+    C.TotalTaxDeposited AS ChallanAmount, 
+    C.ModeOfDeposit, 
+    C.BankBranchCode AS BSRCode, 
+    C.ChallanNo AS ChallanNo, 
+    C.DateOfChallan, 
+    C.MinorHead, 
+    COALESCE(T.UtilizedAmount,0) AS UtilizedAmount, 
+    C.TDS - COALESCE(T.UtilizedAmount,0) AS BalanceAmount
+FROM " & strTable27QChallan & " C
+LEFT JOIN (
+   SELECT ChallanRowNo, 
+          SUM(TotalTaxDeposited) AS UtilizedAmount
+   FROM " & strTable27QTDS & "
+   WHERE AssesseeNo = " & lnAssesseeNo & " 
+     AND ReturnType = '" & strReturnType & "'
+   GROUP BY ChallanRowNo
+) T ON C.SrNo = T.ChallanRowNo
+WHERE C.AssesseeNo = " & lnAssesseeNo & " AND C.ReturnType = '" & strReturnType & "'
+ORDER BY C.DateOfChallan"
+            Else
+                ShowErrorMessage("Form 27Q Table not found for selected quater.")
+            End If
+        End If
+
+        Dim DT As DataTable = GetTable(strSqll)
+        If DT.Rows.Count > 0 Then
+            ' Heading and cell-type auto-generation are off, so the SELECT column order must match
+            ' the 13 designer columns. The balance must come last, at index 12.
+            sprChallan.DataSource = DT
+            ShowMessage("Data load successfully.")
+            ' Called directly so rows are highlighted as soon as the data loads.
+            sprChallan_Change(Nothing, Nothing)
+        Else
+            ShowErrorMessage("Data not found")
+        End If
+    End Sub
+
+    Private Sub frmChallanReport_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        cboTY.Items.AddRange(strFYList)
+        Me.BackColor = frmAssesseeIndex.BackColor
+        Me.BackgroundImage = frmAssesseeIndex.btnImage.BackgroundImage
+        Me.BackgroundImageLayout = ImageLayout.Stretch
+        Panel1.BackgroundImage = frmAssesseeIndex.btnImage.BackgroundImage : Panel1.BackgroundImageLayout = ImageLayout.Stretch
+        Panel2.BackgroundImage = frmAssesseeIndex.btnImage.BackgroundImage : Panel2.BackgroundImageLayout = ImageLayout.Stretch
+        Me.Text = Me.Text & "- " & strAssesseeName
+        lblDeductorName.Text = strAssesseeName & "   [" & frmAssesseeIndex.txtTAN.Text & "]"
+    End Sub
+
+    Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBox1.Click
+        ExportSpreadsheetToExcel(sprChallan)
+    End Sub
+
+
+    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        Dim dict As New Dictionary(Of String, Integer)()
+
+        ' The key is amount, BSR code, challan serial and date. Rows where all four are blank are
+        ' skipped.
+        For i As Integer = 0 To sprChallan_Sheet1.NonEmptyRowCount - 1
+            ' Create a composite key using multiple columns
+            Dim key As String = Trim(sprChallan_Sheet1.Cells(i, 5).Text) & "|" & Trim(sprChallan_Sheet1.Cells(i, 7).Text) & "|" & Trim(sprChallan_Sheet1.Cells(i, 8).Text) & "|" & Trim(sprChallan_Sheet1.Cells(i, 9).Text)
+
+            If key.Replace("|", "") <> "" Then
+                If dict.ContainsKey(key) Then
+                    ' Duplicate row found
+                    sprChallan_Sheet1.Rows(i).BackColor = Color.LightPink
+                    ' The index of the first row with this key is kept, so that row is marked
+                    ' along with every later copy.
+                    sprChallan_Sheet1.Rows(dict(key)).BackColor = Color.LightPink
+                Else
+                    dict.Add(key, i)
+                End If
+            End If
+        Next
+
+    End Sub
+
+    ''' <summary>
+    ''' Every change repaints all rows, which also clears the pink left by the duplicate check.
+    ''' </summary>
+    Private Sub sprChallan_Change(sender As Object, e As FarPoint.Win.Spread.ChangeEventArgs) Handles sprChallan.Change
+        If sprChallan_Sheet1.NonEmptyRowCount > 0 Then
+            For intLoop As Int16 = 0 To sprChallan_Sheet1.NonEmptyRowCount - 1
+                With sprChallan_Sheet1
+                    ' A balance of zero or less leaves the row uncoloured.
+                    If Val(.Cells(intLoop, 12).Value) > 0 Then
+                        .Rows(intLoop).BackColor = Color.LightGreen
+                    Else
+                        .Rows(intLoop).BackColor = Color.Transparent
+                    End If
+                End With
+
+            Next intLoop
+        End If
+    End Sub
+End Class

@@ -1,0 +1,54 @@
+Partial Class frmForm13
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents sprTCSScheduleII As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprTCSScheduleII_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents grpCollection As System.Windows.Forms.GroupBox
+    Friend WithEvents grpAnnI As System.Windows.Forms.GroupBox
+    Friend WithEvents sprNotInsuranceCommission As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprNotInsuranceCommission_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprImmovableProperty As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprImmovableProperty_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprII As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprOtherInterest_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprFees As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprFees_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprUnits As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprUnits_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprLotteryCommission As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprLotteryCommission_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprRent As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprSalari As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprContract As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprOtherInterest As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprDividends As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprIntOnSecurities As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprRent_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprContract_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprInsurenceIII As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprInsurenceIII_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprSalari_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents btnPreviewAnnexureI As System.Windows.Forms.Button
+    Friend WithEvents sprDividends_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents txtAnnIAddII As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents txtAnnIAddI As System.Windows.Forms.TextBox
+    Friend WithEvents mskAnn1Date As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents sprIntOnSecurities_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents Label75 As System.Windows.Forms.Label
+    Friend WithEvents txtAnn1Place As System.Windows.Forms.TextBox
+    Friend WithEvents Label76 As System.Windows.Forms.Label
+    Friend WithEvents strAnnexIFooter As System.Windows.Forms.Label
+    Friend WithEvents Label78 As System.Windows.Forms.Label
+    Friend WithEvents strAnnexIHeader As System.Windows.Forms.Label
+    Friend WithEvents Label80 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents sprAnnIA As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprAnnIA_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents btnPreviewAnnexureIA As System.Windows.Forms.Button
+    Friend WithEvents Label81 As System.Windows.Forms.Label
+    Friend WithEvents Label82 As System.Windows.Forms.Label
+    Friend WithEvents Label83 As System.Windows.Forms.Label
+    Friend WithEvents Label84 As System.Windows.Forms.Label
+    Friend WithEvents sprSalary As FarPoint.Win.Spread.FpSpread
+End Class

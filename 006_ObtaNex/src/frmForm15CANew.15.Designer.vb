@@ -1,0 +1,4 @@
+Partial Class frmForm15CANew
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,65 @@
+Partial Class frmForm15CBNew
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtCGBasis As System.Windows.Forms.TextBox
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents txtSTCG As System.Windows.Forms.TextBox
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents txtLTCG As System.Windows.Forms.TextBox
+    Friend WithEvents cboCG As System.Windows.Forms.ComboBox
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents txtBPBasis As System.Windows.Forms.TextBox
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents txtBPIncome As System.Windows.Forms.TextBox
+    Friend WithEvents cboBP As System.Windows.Forms.ComboBox
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents cboTaxable As System.Windows.Forms.ComboBox
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents txtOSReason As System.Windows.Forms.TextBox
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents txtOSRate As System.Windows.Forms.TextBox
+    Friend WithEvents Label329 As System.Windows.Forms.Label
+    Friend WithEvents Label330 As System.Windows.Forms.Label
+    Friend WithEvents txtTDSForeign As System.Windows.Forms.TextBox
+    Friend WithEvents Label328 As System.Windows.Forms.Label
+    Friend WithEvents txtTDSINR As System.Windows.Forms.TextBox
+    Friend WithEvents Label331 As System.Windows.Forms.Label
+    Friend WithEvents mskTDSDate As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label335 As System.Windows.Forms.Label
+    Friend WithEvents txtActualTDS As System.Windows.Forms.TextBox
+    Friend WithEvents Label334 As System.Windows.Forms.Label
+    Friend WithEvents txtRate As System.Windows.Forms.TextBox
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents txtCertNo As System.Windows.Forms.TextBox
+    Friend WithEvents txtFirmName As System.Windows.Forms.TextBox
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents txtMembershipNumber As System.Windows.Forms.TextBox
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents Label49 As System.Windows.Forms.Label
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents Label48 As System.Windows.Forms.Label
+    Friend WithEvents lblID As System.Windows.Forms.Label
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents btnSave As System.Windows.Forms.Button
+    Friend WithEvents btnPreview As System.Windows.Forms.Button
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents Label51 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtTop As System.Windows.Forms.TextBox
+    Friend WithEvents txtLeft As System.Windows.Forms.TextBox
+    Friend WithEvents Label52 As System.Windows.Forms.Label
+    Friend WithEvents Label270 As System.Windows.Forms.Label
+    Friend WithEvents lblAssesseeNo As System.Windows.Forms.Label
+    Friend WithEvents cboPrefixRemitter As System.Windows.Forms.ComboBox
+    Friend WithEvents Label50 As System.Windows.Forms.Label
+    Friend WithEvents Label53 As System.Windows.Forms.Label
+    Friend WithEvents cboIWe As System.Windows.Forms.ComboBox
+    Friend WithEvents Label63 As System.Windows.Forms.Label
+    Friend WithEvents txtBeneficiaryCity As System.Windows.Forms.TextBox
+    Friend WithEvents Label61 As System.Windows.Forms.Label
+
+End Class

@@ -1,0 +1,57 @@
+Partial Class frmForm15CBNew
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents btnValidateData As System.Windows.Forms.Button
+    Friend WithEvents tab15CB As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents btnUploadForm As System.Windows.Forms.Button
+    Friend WithEvents btnDSC As System.Windows.Forms.Button
+    Friend WithEvents btnValidateXml As System.Windows.Forms.Button
+    Friend WithEvents btnImportXML As System.Windows.Forms.Button
+    Friend WithEvents btnGenerateXML As System.Windows.Forms.Button
+    Friend WithEvents cboAccountantName As System.Windows.Forms.ComboBox
+    Friend WithEvents cboRBICode As System.Windows.Forms.ComboBox
+    Friend WithEvents Label87 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtOtherNatureOfRemittance As System.Windows.Forms.TextBox
+    Friend WithEvents txtBeneficiaryState As System.Windows.Forms.TextBox
+    Friend WithEvents Label89 As System.Windows.Forms.Label
+    Friend WithEvents Label88 As System.Windows.Forms.Label
+    Friend WithEvents btnRefreshList As System.Windows.Forms.Button
+    Friend WithEvents btnMaster As System.Windows.Forms.Button
+    Friend WithEvents sprValidation As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprValidation_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents txtCAPAN As System.Windows.Forms.TextBox
+    Friend WithEvents Label91 As System.Windows.Forms.Label
+    Friend WithEvents txtCAUserID As System.Windows.Forms.TextBox
+    Friend WithEvents Label90 As System.Windows.Forms.Label
+    Friend WithEvents txtAccountantName As System.Windows.Forms.TextBox
+    Friend WithEvents lblFY As System.Windows.Forms.Label
+    Friend WithEvents Label92 As System.Windows.Forms.Label
+    Friend WithEvents cboList As System.Windows.Forms.ComboBox
+    Friend WithEvents Label93 As System.Windows.Forms.Label
+    Friend WithEvents btnNew As System.Windows.Forms.Button
+    Friend WithEvents btnDeleteForm As System.Windows.Forms.Button
+    Friend WithEvents txtAccountantState As System.Windows.Forms.TextBox
+    Friend WithEvents grpCAMaster As System.Windows.Forms.GroupBox
+    Friend WithEvents btnCancelCAMaster As System.Windows.Forms.Button
+    Friend WithEvents btnSaveCAMaster As System.Windows.Forms.Button
+    Friend WithEvents sprCAMaster As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprCAMaster_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents txtCAPassword As System.Windows.Forms.TextBox
+    Friend WithEvents Label95 As System.Windows.Forms.Label
+    Friend WithEvents mskCADOB As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label94 As System.Windows.Forms.Label
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents Label102 As System.Windows.Forms.Label
+    Friend WithEvents Label101 As System.Windows.Forms.Label
+    Friend WithEvents Label100 As System.Windows.Forms.Label
+    Friend WithEvents Label99 As System.Windows.Forms.Label
+    Friend WithEvents Label98 As System.Windows.Forms.Label
+    Friend WithEvents Label97 As System.Windows.Forms.Label
+    Friend WithEvents Label96 As System.Windows.Forms.Label
+    Friend WithEvents Label103 As System.Windows.Forms.Label
+    Friend WithEvents Label104 As System.Windows.Forms.Label
+End Class

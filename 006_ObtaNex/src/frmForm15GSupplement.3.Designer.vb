@@ -1,0 +1,56 @@
+Partial Class frmForm15GSupplement
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lnkInstruction As System.Windows.Forms.LinkLabel
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents lnkRegisterGuide As System.Windows.Forms.LinkLabel
+    Friend WithEvents lnkLoginUpload As System.Windows.Forms.LinkLabel
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents btnExport15G As System.Windows.Forms.Button
+    Friend WithEvents txtExportPath As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents btnBrowse As System.Windows.Forms.Button
+    Friend WithEvents grpAuthorizePersonDetails As System.Windows.Forms.GroupBox
+    Friend WithEvents btnCloseAuthorizeDetails As System.Windows.Forms.Button
+    Friend WithEvents btnSaveAuthorizeDetails As System.Windows.Forms.Button
+    Friend WithEvents mskSignDate As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents txtPRPlace As System.Windows.Forms.TextBox
+    Friend WithEvents txtPRPhone As System.Windows.Forms.TextBox
+    Friend WithEvents txtPRSTDCode As System.Windows.Forms.TextBox
+    Friend WithEvents txtPREmail As System.Windows.Forms.TextBox
+    Friend WithEvents txtPRAddress As System.Windows.Forms.TextBox
+    Friend WithEvents txtPRPAN As System.Windows.Forms.TextBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents btnFillFromMaster As System.Windows.Forms.Button
+    Friend WithEvents txtPRName As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents btnAuthorizePerson As System.Windows.Forms.Button
+    Friend WithEvents txtPRMobile As System.Windows.Forms.TextBox
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents PreviewPrintForm15GForSelectedRecordOnlySingleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PrintForm15GForSelectedRecordSingleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExportToExcelToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PrintPreviewSheetToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExportToExcelToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnImportTabDelimitedBasicDetails As System.Windows.Forms.Button
+    Friend WithEvents btnImportTabDelimitedIncomeDetails As System.Windows.Forms.Button
+    Friend WithEvents lblStatus As System.Windows.Forms.Label
+    Friend WithEvents lnkDownloadTemplate As System.Windows.Forms.LinkLabel
+    Friend WithEvents btnUploadForm As System.Windows.Forms.Button
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents lblDueDate As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents txtAckNo As System.Windows.Forms.TextBox
+    Friend WithEvents lblAckNo As System.Windows.Forms.Label
+    Friend WithEvents btnFillFromBasic As System.Windows.Forms.Button
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents chkBulkExport As System.Windows.Forms.CheckBox
+End Class

@@ -1,0 +1,52 @@
+Partial Class frmForm16
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents sprDeduction As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprDeduction_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprInvestment As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprInvestment_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents Label84 As System.Windows.Forms.Label
+    Friend WithEvents Label80 As System.Windows.Forms.Label
+    Friend WithEvents txtOtherChapVIA As System.Windows.Forms.TextBox
+    Friend WithEvents Label106 As System.Windows.Forms.Label
+    Friend WithEvents btnExportCertificate As System.Windows.Forms.Button
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents btnSave As System.Windows.Forms.Button
+    Friend WithEvents btnPreview As System.Windows.Forms.Button
+    Friend WithEvents btnDeleteAll As System.Windows.Forms.Button
+    Friend WithEvents btnDeleteSelected As System.Windows.Forms.Button
+    Friend WithEvents lblAssesseeNo As System.Windows.Forms.Label
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtTop As System.Windows.Forms.TextBox
+    Friend WithEvents txtLeft As System.Windows.Forms.TextBox
+    Friend WithEvents Label108 As System.Windows.Forms.Label
+    Friend WithEvents Label109 As System.Windows.Forms.Label
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents cboCertificateList As System.Windows.Forms.ComboBox
+    Friend WithEvents cboQ4 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblQ4 As System.Windows.Forms.Label
+    Friend WithEvents cboQ3 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblQ3 As System.Windows.Forms.Label
+    Friend WithEvents cboQ2 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblQ2 As System.Windows.Forms.Label
+    Friend WithEvents cboQ1 As System.Windows.Forms.ComboBox
+    Friend WithEvents lblQ1 As System.Windows.Forms.Label
+    Friend WithEvents radComputation As System.Windows.Forms.RadioButton
+    Friend WithEvents rad24Q As System.Windows.Forms.RadioButton
+    Friend WithEvents radManual As System.Windows.Forms.RadioButton
+    Friend WithEvents btnNew As System.Windows.Forms.Button
+    Friend WithEvents btnGenerateCertificate As System.Windows.Forms.Button
+    Friend WithEvents btnAutoFillReceiptNo As System.Windows.Forms.Button
+    Friend WithEvents chkPreviewPartBOnly As System.Windows.Forms.CheckBox
+    Friend WithEvents chkShowNilTDSCertificate As System.Windows.Forms.CheckBox
+    Friend WithEvents TabPage6 As System.Windows.Forms.TabPage
+    Friend WithEvents btnSaveCustomNoAndStatus As System.Windows.Forms.Button
+    Friend WithEvents btnExportRegister As System.Windows.Forms.Button
+    Friend WithEvents btnPreviewRegister As System.Windows.Forms.Button
+    Friend WithEvents sprRegister As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprRegister_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents chkStartCertificate As System.Windows.Forms.CheckBox
+    Friend WithEvents chkAlwaysStartPartBinNewPage As System.Windows.Forms.CheckBox
+    Friend WithEvents txtStandardDeduction As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+End Class

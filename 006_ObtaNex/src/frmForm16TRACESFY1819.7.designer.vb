@@ -1,0 +1,56 @@
+Partial Class frmForm16TRACESFY1819
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtUserNote As TextBox
+    Friend WithEvents Label50 As Label
+    Friend WithEvents Label67 As Label
+    Friend WithEvents txtTotalGrossSalary As TextBox
+    Friend WithEvents txtSalaryC As TextBox
+    Friend WithEvents txtSalaryB As TextBox
+    Friend WithEvents Label66 As Label
+    Friend WithEvents Label65 As Label
+    Friend WithEvents Label64 As Label
+    Friend WithEvents Label62 As Label
+    Friend WithEvents Label63 As Label
+    Friend WithEvents Label61 As Label
+    Friend WithEvents txtSalaryA As TextBox
+    Friend WithEvents Label60 As Label
+    Friend WithEvents Label59 As Label
+    Friend WithEvents Label58 As Label
+    Friend WithEvents Label57 As Label
+    Friend WithEvents Label56 As Label
+    Friend WithEvents Label55 As Label
+    Friend WithEvents Label54 As Label
+    Friend WithEvents Label53 As Label
+    Friend WithEvents Label51 As Label
+    Friend WithEvents Label78 As Label
+    Friend WithEvents txtIncomeChargeableToSalary As TextBox
+    Friend WithEvents txtTotal16Deduction As TextBox
+    Friend WithEvents Label75 As Label
+    Friend WithEvents Label76 As Label
+    Friend WithEvents txtProfTax As TextBox
+    Friend WithEvents txtEntertainmentAllowance As TextBox
+    Friend WithEvents Label71 As Label
+    Friend WithEvents Label72 As Label
+    Friend WithEvents Label73 As Label
+    Friend WithEvents txtTaxablePreviousEmployer As TextBox
+    Friend WithEvents Label69 As Label
+    Friend WithEvents txtCurrEmployerSalaryAfterUnderSec10Ded As TextBox
+    Friend WithEvents Label68 As Label
+    Friend WithEvents txtDeduction10 As TextBox
+    Friend WithEvents sprSection10 As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprSection10_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents Label79 As Label
+    Friend WithEvents Label81 As Label
+    Friend WithEvents Label82 As Label
+    Friend WithEvents Label83 As Label
+    Friend WithEvents Label105 As Label
+    Friend WithEvents txtTaxPayableOrRefund As TextBox
+    Friend WithEvents txtTotalTaxDeducted As TextBox
+    Friend WithEvents txtTDSPrevEmployer As TextBox
+    Friend WithEvents txtTaxDeductedCurrEmployer As TextBox
+    Friend WithEvents txtTaxAfterRelief As TextBox
+    Friend WithEvents txtRelief As TextBox
+    Friend WithEvents txtTaxPayble As TextBox
+    Friend WithEvents txtHealthEduCess As TextBox
+End Class

@@ -1,0 +1,54 @@
+Partial Class frmForm16TRACESFY1819
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtSurcharge As TextBox
+    Friend WithEvents txtRebate87A As TextBox
+    Friend WithEvents txtTaxOnTotalIncome As TextBox
+    Friend WithEvents txtTotalTaxableIncome As TextBox
+    Friend WithEvents txtAgrDed As TextBox
+    Friend WithEvents Label97 As Label
+    Friend WithEvents Label98 As Label
+    Friend WithEvents Label99 As Label
+    Friend WithEvents Label100 As Label
+    Friend WithEvents Label92 As Label
+    Friend WithEvents Label93 As Label
+    Friend WithEvents Label94 As Label
+    Friend WithEvents lblCess As Label
+    Friend WithEvents Label96 As Label
+    Friend WithEvents Label88 As Label
+    Friend WithEvents Label89 As Label
+    Friend WithEvents Label90 As Label
+    Friend WithEvents sprDeduction As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprDeduction_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents Label106 As Label
+    Friend WithEvents btnImportFile As Button
+    Friend WithEvents btnExportCertificate As Button
+    Friend WithEvents btnClose As Button
+    Friend WithEvents btnSave As Button
+    Friend WithEvents btnPreview As Button
+    Friend WithEvents btnDeleteAll As Button
+    Friend WithEvents btnDeleteSelected As Button
+    Friend WithEvents lblAssesseeNo As Label
+    Friend WithEvents btnFillPartBAll As Button
+    Friend WithEvents btnFillPartBSelected As Button
+    Friend WithEvents Label107 As Label
+    Friend WithEvents GroupBox1 As GroupBox
+    Friend WithEvents txtTop As TextBox
+    Friend WithEvents txtLeft As TextBox
+    Friend WithEvents Label108 As Label
+    Friend WithEvents Label109 As Label
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents cboCertificateList As ComboBox
+    Friend WithEvents chkPreviewPartBOnly As CheckBox
+    Friend WithEvents chkStartCertificate As CheckBox
+    Friend WithEvents chkDigitallySignCertificate As CheckBox
+    Friend WithEvents grpExportAndMerge As GroupBox
+    Friend WithEvents txtStatus As TextBox
+    Friend WithEvents btnBrowse12BA As Button
+    Friend WithEvents txt12BAPath As TextBox
+    Friend WithEvents lbl12BA2 As Label
+    Friend WithEvents lbl12BA As Label
+    Friend WithEvents chkInclude12BA As CheckBox
+    Friend WithEvents Label11 As Label
+    Friend WithEvents txtStandardDeduction As TextBox
+End Class

@@ -1,0 +1,54 @@
+Partial Class frmForm16TRACESFY1819
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label110 As System.Windows.Forms.Label
+    Friend WithEvents txtHRA10of13A As System.Windows.Forms.TextBox
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents txtLeaveEncashment10Of10AA As System.Windows.Forms.TextBox
+    Friend WithEvents Label95 As System.Windows.Forms.Label
+    Friend WithEvents txtCommutedPension10of10A As System.Windows.Forms.TextBox
+    Friend WithEvents Label111 As System.Windows.Forms.Label
+    Friend WithEvents txtGratuity10of10 As System.Windows.Forms.TextBox
+    Friend WithEvents Label112 As System.Windows.Forms.Label
+    Friend WithEvents txtTravelConcession10Of5 As System.Windows.Forms.TextBox
+    Friend WithEvents Label113 As System.Windows.Forms.Label
+    Friend WithEvents txtOtherSection10Exempt As System.Windows.Forms.TextBox
+    Friend WithEvents Label114 As System.Windows.Forms.Label
+    Friend WithEvents Label115 As System.Windows.Forms.Label
+    Friend WithEvents Label74 As System.Windows.Forms.Label
+    Friend WithEvents Label70 As System.Windows.Forms.Label
+    Friend WithEvents txtTotalOtherSourceIncome As System.Windows.Forms.TextBox
+    Friend WithEvents Label77 As System.Windows.Forms.Label
+    Friend WithEvents Label80 As System.Windows.Forms.Label
+    Friend WithEvents txtTotalOtherIncome As System.Windows.Forms.TextBox
+    Friend WithEvents Label84 As System.Windows.Forms.Label
+    Friend WithEvents txtGrossTotalIncome As System.Windows.Forms.TextBox
+    Friend WithEvents txtTotalHPIncome As System.Windows.Forms.TextBox
+    Friend WithEvents Label85 As System.Windows.Forms.Label
+    Friend WithEvents Label103 As System.Windows.Forms.Label
+    Friend WithEvents txt80TTADeductible As System.Windows.Forms.TextBox
+    Friend WithEvents txt80TTAQualifying As System.Windows.Forms.TextBox
+    Friend WithEvents txt80TTAGross As System.Windows.Forms.TextBox
+    Friend WithEvents Label124 As System.Windows.Forms.Label
+    Friend WithEvents txt80GDeductible As System.Windows.Forms.TextBox
+    Friend WithEvents txt80GQualifying As System.Windows.Forms.TextBox
+    Friend WithEvents txt80GGross As System.Windows.Forms.TextBox
+    Friend WithEvents Label123 As System.Windows.Forms.Label
+    Friend WithEvents Label120 As System.Windows.Forms.Label
+    Friend WithEvents txt80EDeductible As System.Windows.Forms.TextBox
+    Friend WithEvents txt80EGross As System.Windows.Forms.TextBox
+    Friend WithEvents Label119 As System.Windows.Forms.Label
+    Friend WithEvents txt80DDeductible As System.Windows.Forms.TextBox
+    Friend WithEvents txt80DGross As System.Windows.Forms.TextBox
+    Friend WithEvents Label118 As System.Windows.Forms.Label
+    Friend WithEvents txt80CCD2Deductible As System.Windows.Forms.TextBox
+    Friend WithEvents txt80CCD2Gross As System.Windows.Forms.TextBox
+    Friend WithEvents Label117 As System.Windows.Forms.Label
+    Friend WithEvents txt80CCD1BDeductible As System.Windows.Forms.TextBox
+    Friend WithEvents txt80CCD1BGross As System.Windows.Forms.TextBox
+    Friend WithEvents Label116 As System.Windows.Forms.Label
+    Friend WithEvents txt80CCEDeductible As System.Windows.Forms.TextBox
+    Friend WithEvents txt80CCD1Deductible As System.Windows.Forms.TextBox
+    Friend WithEvents txt80CCCDeductible As System.Windows.Forms.TextBox
+    Friend WithEvents txt80CDeductible As System.Windows.Forms.TextBox
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmForm49B
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,53 @@
+Partial Class frmForm61A
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtFlat As System.Windows.Forms.TextBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents txtTAN As System.Windows.Forms.TextBox
+    Friend WithEvents txtPAN As System.Windows.Forms.TextBox
+    Friend WithEvents txtName As System.Windows.Forms.TextBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents mskPreviousRRRDate As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents txtPreviousRRRNumber As System.Windows.Forms.TextBox
+    Friend WithEvents mskOriginalRRDate As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents txtOriginalRRRNumber As System.Windows.Forms.TextBox
+    Friend WithEvents txtTotalValueOfTrans As System.Windows.Forms.TextBox
+    Friend WithEvents txtTotalTransaction As System.Windows.Forms.TextBox
+    Friend WithEvents cboCITCode As System.Windows.Forms.ComboBox
+    Friend WithEvents txtAddressCIB As System.Windows.Forms.TextBox
+    Friend WithEvents mskFY As System.Windows.Forms.Label
+    Friend WithEvents cboSupplementryFiled As System.Windows.Forms.ComboBox
+    Friend WithEvents cboMedium As System.Windows.Forms.ComboBox
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents cboStatus As System.Windows.Forms.ComboBox
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents txtPin As System.Windows.Forms.TextBox
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents cboDistrict As System.Windows.Forms.ComboBox
+    Friend WithEvents cboState As System.Windows.Forms.ComboBox
+    Friend WithEvents mskCITLetterDate As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents txtCITLetterRefNumber As System.Windows.Forms.TextBox
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents sprTranDetail As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprTranDetail_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents btnRefreshTotal As System.Windows.Forms.Button
+    Friend WithEvents txtPrevTotalAmt As System.Windows.Forms.TextBox
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents txtPrevTotalAIRTransaction As System.Windows.Forms.TextBox
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+End Class

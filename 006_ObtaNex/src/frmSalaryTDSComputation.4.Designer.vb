@@ -1,0 +1,49 @@
+Partial Class frmSalaryTDSComputation
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents DownloadChallanFileExternallyWithIEToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents grpAddDeductee As System.Windows.Forms.GroupBox
+    Friend WithEvents mskLeavingDate As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label89 As System.Windows.Forms.Label
+    Friend WithEvents mskDOJ As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label88 As System.Windows.Forms.Label
+    Friend WithEvents txtDesignation As System.Windows.Forms.TextBox
+    Friend WithEvents Label87 As System.Windows.Forms.Label
+    Friend WithEvents mskDOB As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label86 As System.Windows.Forms.Label
+    Friend WithEvents cboSex As System.Windows.Forms.ComboBox
+    Friend WithEvents Label75 As System.Windows.Forms.Label
+    Friend WithEvents radNo As System.Windows.Forms.RadioButton
+    Friend WithEvents radYes As System.Windows.Forms.RadioButton
+    Friend WithEvents btnCancelDeductee As System.Windows.Forms.Button
+    Friend WithEvents btnSaveDeductee As System.Windows.Forms.Button
+    Friend WithEvents cboResStatus As System.Windows.Forms.ComboBox
+    Friend WithEvents txtDeducteeBranch As System.Windows.Forms.TextBox
+    Friend WithEvents cboDeducteeStatus As System.Windows.Forms.ComboBox
+    Friend WithEvents txtDeducteePIN As System.Windows.Forms.TextBox
+    Friend WithEvents txtAddress3 As System.Windows.Forms.TextBox
+    Friend WithEvents txtAddress2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtAddress1 As System.Windows.Forms.TextBox
+    Friend WithEvents txtDeducteePAN As System.Windows.Forms.TextBox
+    Friend WithEvents txtName As System.Windows.Forms.TextBox
+    Friend WithEvents Label85 As System.Windows.Forms.Label
+    Friend WithEvents Label84 As System.Windows.Forms.Label
+    Friend WithEvents Label83 As System.Windows.Forms.Label
+    Friend WithEvents Label82 As System.Windows.Forms.Label
+    Friend WithEvents Label81 As System.Windows.Forms.Label
+    Friend WithEvents Label80 As System.Windows.Forms.Label
+    Friend WithEvents Label79 As System.Windows.Forms.Label
+    Friend WithEvents Label78 As System.Windows.Forms.Label
+    Friend WithEvents Label77 As System.Windows.Forms.Label
+    Friend WithEvents Label76 As System.Windows.Forms.Label
+    Friend WithEvents picMaster As System.Windows.Forms.PictureBox
+    Friend WithEvents ContextMenuStripEntry As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents AddNewEmployeeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UpdatePANAndStatusFromNameFromDeducteeMasterForSelectedTransactionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UpdatePANAndStatusFromNameFromDeducteeMasterForAllTransactionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ReceivingBankMasterToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RefreshReceivingBankDropdownToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ViewBINDetailsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnViewData As System.Windows.Forms.Button
+    Friend WithEvents mskPeriodTo As System.Windows.Forms.MaskedTextBox
+End Class
