@@ -1,3 +1,5 @@
+' Completed from the generated proxy of the vendor's licence web service (GetLicenseFile): the proxy class and the
+' event-args types of its delegates. The service can't be reached from here (see the class below).
 Namespace GalreRenLicense
 
     ''' <summary>
@@ -38,5 +40,136 @@ Namespace GalreRenLicense
     ''' </summary>
     <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9221.0")>
     Public Delegate Sub UpdateRegisteredUserProfileRequestCompletedEventHandler(ByVal sender As Object, ByVal e As UpdateRegisteredUserProfileRequestCompletedEventArgs)
+
+    ''' <summary>
+    ''' The web service's proxy, with the operations the programs call. Its address is the appSettings
+    ''' key "GalreRenLicense.GetLicenseFile"; without one it points at this machine (127.0.0.1), where no such service runs,
+    ''' so a call fails as an unreachable service does.
+    ''' </summary>
+    <System.Web.Services.WebServiceBindingAttribute(Name:="GetLicenseFileSoap", [Namespace]:="http://tempuri.org/")> _
+    Partial Public Class GetLicenseFile
+        Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
+
+        Public Sub New()
+            Me.Url = If(Global.System.Configuration.ConfigurationManager.AppSettings("GalreRenLicense.GetLicenseFile"), "http://127.0.0.1/GetLicenseFile.asmx")
+        End Sub
+
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/CallGetLicenseFile", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)> _
+        Public Function CallGetLicenseFile(ByVal TPCRN As String, ByVal Location As String) As System.Xml.XmlNode
+            Return CType(Me.Invoke("CallGetLicenseFile", New Object() {TPCRN, Location})(0), System.Xml.XmlNode)
+        End Function
+
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/GetRegisteredUserProfile", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)> _
+        Public Function GetRegisteredUserProfile(ByVal MobileNo As String) As System.Xml.XmlNode
+            Return CType(Me.Invoke("GetRegisteredUserProfile", New Object() {MobileNo})(0), System.Xml.XmlNode)
+        End Function
+
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/UpdateRegisteredUserProfileRequest", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)> _
+        Public Function UpdateRegisteredUserProfileRequest(ByVal MobileNo As String) As System.Xml.XmlNode
+            Return CType(Me.Invoke("UpdateRegisteredUserProfileRequest", New Object() {MobileNo})(0), System.Xml.XmlNode)
+        End Function
+
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/UpdateRegisteredUserProfile", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)> _
+        Public Function UpdateRegisteredUserProfile(ByVal MobileNo As String, ByVal OTP As String, ByVal objUser As FreeLicenseRegisteredUser) As System.Xml.XmlNode
+            Return CType(Me.Invoke("UpdateRegisteredUserProfile", New Object() {MobileNo, OTP, objUser})(0), System.Xml.XmlNode)
+        End Function
+    End Class
+
+    ''' <summary>
+    ''' A free-licence user's profile, as UpdateRegisteredUserProfile sends it.
+    ''' </summary>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://tempuri.org/")> _
+    Public Class FreeLicenseRegisteredUser
+        Public MobileNo, EmailID, CompanyName, PrefixCP, ContactPerson, STDCode, PhoneNo, GSTIN As String
+        Public Address1, Address2, Address3, City, State, Pin, Profession, Website, Remark, OrgType As String
+    End Class
+
+    ''' <summary>
+    ''' Arguments of the delegates above: the result of one completed call.
+    ''' </summary>
+    Public Class XmlNodeCompletedEventArgs
+        Inherits System.ComponentModel.AsyncCompletedEventArgs
+        Private ReadOnly results() As Object
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(exception, cancelled, userState)
+            Me.results = results
+        End Sub
+        Public ReadOnly Property Result() As System.Xml.XmlNode
+            Get
+                Me.RaiseExceptionIfNecessary()
+                Return CType(Me.results(0), System.Xml.XmlNode)
+            End Get
+        End Property
+    End Class
+
+    Public Class ActivateProductCompletedEventArgs
+        Inherits XmlNodeCompletedEventArgs
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(results, exception, cancelled, userState)
+        End Sub
+    End Class
+
+    Public Class CallGetLicenseFileCompletedEventArgs
+        Inherits XmlNodeCompletedEventArgs
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(results, exception, cancelled, userState)
+        End Sub
+    End Class
+
+    Public Class GenerateTRCRNCompletedEventArgs
+        Inherits XmlNodeCompletedEventArgs
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(results, exception, cancelled, userState)
+        End Sub
+    End Class
+
+    Public Class GetRegisteredUserProfileCompletedEventArgs
+        Inherits XmlNodeCompletedEventArgs
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(results, exception, cancelled, userState)
+        End Sub
+    End Class
+
+    Public Class GetTPCRNInfoCompletedEventArgs
+        Inherits XmlNodeCompletedEventArgs
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(results, exception, cancelled, userState)
+        End Sub
+    End Class
+
+    Public Class RegisterFreeUserCompletedEventArgs
+        Inherits XmlNodeCompletedEventArgs
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(results, exception, cancelled, userState)
+        End Sub
+    End Class
+
+    Public Class UpdateGSTINCompletedEventArgs
+        Inherits XmlNodeCompletedEventArgs
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(results, exception, cancelled, userState)
+        End Sub
+    End Class
+
+    Public Class UpdateProfileCompletedEventArgs
+        Inherits XmlNodeCompletedEventArgs
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(results, exception, cancelled, userState)
+        End Sub
+    End Class
+
+    Public Class UpdateRegisteredUserProfileCompletedEventArgs
+        Inherits XmlNodeCompletedEventArgs
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(results, exception, cancelled, userState)
+        End Sub
+    End Class
+
+    Public Class UpdateRegisteredUserProfileRequestCompletedEventArgs
+        Inherits XmlNodeCompletedEventArgs
+        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
+            MyBase.New(results, exception, cancelled, userState)
+        End Sub
+    End Class
 
 End Namespace
