@@ -614,8 +614,7 @@ L0:
 
                     appearance.SignatureGraphic = ImgWatermark
                     appearance.SignatureGraphic.Alignment = iTextSharp.text.Image.UNDERLYING
-                    appearance.SignatureGraphic.ScaleToFitLineWhenOverflow = True
-                    appearance.SignatureRenderingMode = iTextSharp.text.pdf.PdfSignatureAppearance.RenderingMode.GRAPHIC_AND_DESCRIPTION
+                    appearance.Render = iTextSharp.text.pdf.PdfSignatureAppearance.SignatureRender.GraphicAndDescription
 
                 End If
 
@@ -726,8 +725,7 @@ L0:
 
                         appearance.SignatureGraphic = ImgWatermark
                         appearance.SignatureGraphic.Alignment = iTextSharp.text.Image.UNDERLYING
-                        appearance.SignatureGraphic.ScaleToFitLineWhenOverflow = True
-                        appearance.SignatureRenderingMode = iTextSharp.text.pdf.PdfSignatureAppearance.RenderingMode.GRAPHIC_AND_DESCRIPTION
+                        appearance.Render = iTextSharp.text.pdf.PdfSignatureAppearance.SignatureRender.GraphicAndDescription
 
                     End If
 
