@@ -89,87 +89,20 @@ Namespace GalreRenLicense
     ''' </summary>
     Public Class XmlNodeCompletedEventArgs
         Inherits System.ComponentModel.AsyncCompletedEventArgs
-        Private ReadOnly results() As Object
-        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(exception, cancelled, userState)
-            Me.results = results
+        Protected Sub New()
+            MyBase.New(Nothing, False, Nothing)
         End Sub
-        Public ReadOnly Property Result() As System.Xml.XmlNode
-            Get
-                Me.RaiseExceptionIfNecessary()
-                Return CType(Me.results(0), System.Xml.XmlNode)
-            End Get
-        End Property
+        Public Property Result As System.Xml.XmlNode
     End Class
 
-    Public Class ActivateProductCompletedEventArgs
-        Inherits XmlNodeCompletedEventArgs
-        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(results, exception, cancelled, userState)
-        End Sub
-    End Class
-
-    Public Class CallGetLicenseFileCompletedEventArgs
-        Inherits XmlNodeCompletedEventArgs
-        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(results, exception, cancelled, userState)
-        End Sub
-    End Class
-
-    Public Class GenerateTRCRNCompletedEventArgs
-        Inherits XmlNodeCompletedEventArgs
-        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(results, exception, cancelled, userState)
-        End Sub
-    End Class
-
-    Public Class GetRegisteredUserProfileCompletedEventArgs
-        Inherits XmlNodeCompletedEventArgs
-        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(results, exception, cancelled, userState)
-        End Sub
-    End Class
-
-    Public Class GetTPCRNInfoCompletedEventArgs
-        Inherits XmlNodeCompletedEventArgs
-        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(results, exception, cancelled, userState)
-        End Sub
-    End Class
-
-    Public Class RegisterFreeUserCompletedEventArgs
-        Inherits XmlNodeCompletedEventArgs
-        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(results, exception, cancelled, userState)
-        End Sub
-    End Class
-
-    Public Class UpdateGSTINCompletedEventArgs
-        Inherits XmlNodeCompletedEventArgs
-        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(results, exception, cancelled, userState)
-        End Sub
-    End Class
-
-    Public Class UpdateProfileCompletedEventArgs
-        Inherits XmlNodeCompletedEventArgs
-        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(results, exception, cancelled, userState)
-        End Sub
-    End Class
-
-    Public Class UpdateRegisteredUserProfileCompletedEventArgs
-        Inherits XmlNodeCompletedEventArgs
-        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(results, exception, cancelled, userState)
-        End Sub
-    End Class
-
-    Public Class UpdateRegisteredUserProfileRequestCompletedEventArgs
-        Inherits XmlNodeCompletedEventArgs
-        Friend Sub New(ByVal results() As Object, ByVal exception As System.Exception, ByVal cancelled As Boolean, ByVal userState As Object)
-            MyBase.New(results, exception, cancelled, userState)
-        End Sub
-    End Class
-
+    Public Class ActivateProductCompletedEventArgs : Inherits XmlNodeCompletedEventArgs : End Class
+    Public Class CallGetLicenseFileCompletedEventArgs : Inherits XmlNodeCompletedEventArgs : End Class
+    Public Class GenerateTRCRNCompletedEventArgs : Inherits XmlNodeCompletedEventArgs : End Class
+    Public Class GetRegisteredUserProfileCompletedEventArgs : Inherits XmlNodeCompletedEventArgs : End Class
+    Public Class GetTPCRNInfoCompletedEventArgs : Inherits XmlNodeCompletedEventArgs : End Class
+    Public Class RegisterFreeUserCompletedEventArgs : Inherits XmlNodeCompletedEventArgs : End Class
+    Public Class UpdateGSTINCompletedEventArgs : Inherits XmlNodeCompletedEventArgs : End Class
+    Public Class UpdateProfileCompletedEventArgs : Inherits XmlNodeCompletedEventArgs : End Class
+    Public Class UpdateRegisteredUserProfileCompletedEventArgs : Inherits XmlNodeCompletedEventArgs : End Class
+    Public Class UpdateRegisteredUserProfileRequestCompletedEventArgs : Inherits XmlNodeCompletedEventArgs : End Class
 End Namespace
