@@ -12,8 +12,6 @@ Imports System.Math
 Imports HtmlAgilityPack
 
 Partial Module GalreRen_TDS
-    Public dsApplicationSetting As DataSet
-    Public strChallanAY() As String
     ''' <summary>
     ''' Splits a non-negative amount into Indian groups (crore, lakh, thousand, hundred, remainder).
     ''' Zero and negative amounts both return "". The crore part is not capped, so 1000000000 passes

@@ -30,11 +30,6 @@ Imports Syncfusion.DocIO.DLS
 Imports Syncfusion.DocIO.Rendering
 Imports System.IO.Compression
 Partial Module GalreRen_TDS
-    ''' <summary>
-    ''' Shared connection state: blnIsMySql picks cnTPTDSMySql over cnTPTDS, and strMySQLDBname is
-    ''' the schema CheckTableExist searches.
-    ''' </summary>
-    Public strMySQLDBname As String, cnTPTDS As SqlClient.SqlConnection, cnTPTDSMySql As MySqlConnection, blnIsMySql As Boolean
 
     ''' <summary>
     ''' Saves the active sheet as HTML beside the chosen path, then renames it to .xls, which Excel

@@ -2,12 +2,6 @@ Imports System.Data.SqlClient
 Imports MySql.Data.MySqlClient
 
 Partial Module GalreRen_TDS
-    Public strAccessLevel As String
-    Public blnEnablePasswordSecurity As Boolean
-    Public LicenseType As License_Type
-    Public blnETDSStandard As Boolean
-    Public blnETDSProfessional As Boolean
-    Public blnETDSCorporate As Boolean
     Public Function EncryptString(ByVal strIn As String) As String
         Dim i As Integer
         EncryptString = ""

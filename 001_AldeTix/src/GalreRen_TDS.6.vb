@@ -7,8 +7,6 @@ Imports FarPoint.Win.Spread.Model
 Imports System.Runtime.InteropServices
 Imports System.Threading.Tasks
 Partial Module GalreRen_TDS
-    Public strRegConnectionString As String
-    Public blnClient As Boolean
     Public Sub CopyNSDLCertificateToAllJavaPath()
         ' A failed copy shows its error and Resume Next moves on to the next Java folder.
         On Error GoTo ErrHand

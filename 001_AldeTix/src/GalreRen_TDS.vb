@@ -9,14 +9,6 @@ Imports Syncfusion.DocToPDFConverter
 
 Partial Module GalreRen_TDS
 
-    ''' <summary>
-    ''' This number is put into the login-details query to pick the saved credentials.
-    ''' </summary>
-    Public lnAssesseeNo As Long
-    ''' <summary>
-    ''' Holds the browser name passed to the automation driver; when it is empty, Chrome is used.
-    ''' </summary>
-    Public strWebbrowser As String
 
     ''' <summary>
     ''' Maps a numeric country code, passed as text, to the country name stored for it.

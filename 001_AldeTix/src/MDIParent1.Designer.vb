@@ -6,7 +6,7 @@ Partial Class MDIParent1
     Friend WithEvents ToolStripStatusLabel As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents StatusStrip As System.Windows.Forms.StatusStrip
     Friend WithEvents MenuStrip As System.Windows.Forms.MenuStrip
-    Friend WithEvents GalreRenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TaxProToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TDSTCSReturnToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Form24G_137ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Form26QToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
@@ -52,8 +52,8 @@ Partial Class MDIParent1
     Friend WithEvents lblExpiryDate As ToolStripStatusLabel
     Friend WithEvents RenewalRequestDetailsDownloadLicenseFileToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents HelpToolStripMenuItem As ToolStripMenuItem
-    Friend WithEvents AboutGalreRenETDSToolStripMenuItem As ToolStripMenuItem
-    Friend WithEvents GalreRenBranchesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AboutTaxProETDSToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TaxProBranchesToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents WhatsNewInFVUFVUChangesToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents WhatsNewInNewVersionNewEnhancementsToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents TemplateToolStripMenuItem As ToolStripMenuItem
@@ -75,8 +75,8 @@ Partial Class MDIParent1
     Friend WithEvents ToolStripMenuItem8 As ToolStripMenuItem
     Friend WithEvents TDSReturnFileTemplateToolStripMenuItem10 As ToolStripMenuItem
     Friend WithEvents Form12BATemplateToolStripMenuItem7 As ToolStripMenuItem
-    Friend WithEvents UpdateYourProfileInGalreRenOnlyForLicenseUserToolStripMenuItem As ToolStripMenuItem
-    Friend WithEvents GalreRenSignatureUtility As ToolStripMenuItem
+    Friend WithEvents UpdateYourProfileInTaxProOnlyForLicenseUserToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TaxProSignatureUtility As ToolStripMenuItem
     Friend WithEvents TDSReportFor3CDToolStripMenuItem7 As ToolStripMenuItem
     Friend WithEvents Form24Q_138NewFY201819ToolStripMenuItem7 As ToolStripMenuItem
     Friend WithEvents Form16FY1819ToolStripMenuItem7 As ToolStripMenuItem

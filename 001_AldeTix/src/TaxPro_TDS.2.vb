@@ -1,4 +1,4 @@
-Partial Module TaxPro_TDS
+Partial Module GalreRen_TDS
 
 	Public Function EncodeStateForEpayment2(ByVal strState As String) As String
 		Dim strStateCode As String = ""

@@ -1,6 +1,6 @@
 Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.CellType
-Partial Module TaxPro_TDS
+Partial Module GalreRen_TDS
 
 
     'Returns State name from Code

@@ -3,7 +3,7 @@ Imports iTextSharp.text
 Imports System.ServiceModel
 Imports System.Xml.Serialization
 
-Partial Module TaxPro_TDS
+Partial Module GalreRen_TDS
     ''' <summary>
     ''' Removes control characters, a set of symbols and punctuation, and every character Chr gives
     ''' for codes 128 to 255. Tab, carriage return and line feed are removed too, so multi-line text

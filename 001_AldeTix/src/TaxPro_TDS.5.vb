@@ -7,7 +7,7 @@ Imports System.Drawing.Printing
 Imports System.Drawing.Text
 Imports System.Data.SqlClient
 
-Partial Module TaxPro_TDS
+Partial Module GalreRen_TDS
     ''' <summary>
     ''' Maps a state name to its index, matched case-insensitively but exactly, so extra spaces or
     ''' unlisted spellings return 0. These indexes differ from the codes EncodeState returns.

@@ -1,4 +1,4 @@
-Partial Module TaxPro_TDS
+Partial Module GalreRen_TDS
 
     ''' <summary>
     ''' Works out late-deposit interest for one deduction. Dates arrive as dd/MM/yyyy text and the

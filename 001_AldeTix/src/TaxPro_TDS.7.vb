@@ -7,10 +7,9 @@ Imports System.Data.SqlClient
 Imports SHDocVw
 Imports System.Security.Cryptography
 Imports System.Web
-Partial Module TaxPro_TDS
+Partial Module GalreRen_TDS
 
 
-    Private Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
     ''' <summary>
     ''' Splits Temp\&lt;ComputerName&gt;-1\PANList.txt into ValidPAN.txt, InValidPAN.txt and
     ''' InValidPANNAME.txt. With blnForm True, no PAN is passed to CheckPANExist and every line is

@@ -14,11 +14,13 @@ Imports System.Text.RegularExpressions
 Imports System.Web
 
 
-Partial Module TaxPro_TDS
+Partial Module GalreRen_TDS
 
 #Region "Variables"
 
-    Private Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
+    Private Sub Sleep(ByVal dwMilliseconds As Long)
+        System.Threading.Thread.Sleep(CInt(dwMilliseconds))
+    End Sub
 
     ''' <summary>
     ''' This is a mutable Public field rather than a Const, so any code can change the limit at run
@@ -122,6 +124,11 @@ Partial Module TaxPro_TDS
     Public strDefaultLinkDescription As String
     Public strDefaultLink As String
     Public TaxProUtility As TPITTDSTools.TaxProTools
+    Public ReadOnly Property GalreRenUtility As TPITTDSTools.TaxProTools
+        Get
+            Return TaxProUtility
+        End Get
+    End Property
     Public strCnTaxProiConnect As String
     Public blnAskForBackup As Boolean
     Public blnPrintFileNo As Boolean

@@ -1316,10 +1316,10 @@ L0:
         Dim strSql As String
         If blnIsMySql = False Then
             ' On SQL Server the table goes into the dbo schema.
-            strSql = "CREATE TABLE [dbo].[DatabaseVersion]([Version] [nvarchar](10) NOT NULL,[Major] [nvarchar](10) NOT NULL,[Minor] [nvarchar](10) NOT NULL)"
+            strSql = "CREATE TABLE [dbo].[TDS_DatabaseVersion]([Version] [nvarchar](10) NOT NULL,[Major] [nvarchar](10) NOT NULL,[Minor] [nvarchar](10) NOT NULL)"
             RunSqlResumeNext(strSql)
         Else
-            strSql = "CREATE TABLE DatabaseVersion(Version nvarchar(10) NOT NULL,Major nvarchar(10) NOT NULL,Minor nvarchar(10) NOT NULL)"
+            strSql = "CREATE TABLE TDS_DatabaseVersion(Version nvarchar(10) NOT NULL,Major nvarchar(10) NOT NULL,Minor nvarchar(10) NOT NULL)"
             RunSqlResumeNext(strSql)
         End If
     End Sub

@@ -68,16 +68,6 @@ Partial Public Class frm140_NonSalaryTDS
 
 	End Sub
 
-	''' <summary>
-	''' Makes a value safe to embed inside a single-quoted SQL literal. Nothing becomes an empty
-	''' string. Only MySQL treats a backslash as an escape inside literals, so backslashes are
-	''' doubled only there. Single quotes are doubled for both engines.
-	''' </summary>
-	Private Function SqlText(ByVal strValue As String) As String
-		If strValue Is Nothing Then Return ""
-		If TaxPro_TDS.blnIsMySql = True Then strValue = strValue.Replace("\", "\\")
-		Return strValue.Replace("'", "''")
-	End Function
 #End Region
 
 #Region "Button Mouse Hover and Leave Events"

@@ -42,13 +42,6 @@ Partial Public Class frm144_NonSalaryNonResidence
 
     End Sub
 
-    Private Function SqlText(ByVal strValue As String) As String
-        If blnIsMySql = False Then
-            Return strValue.Replace("'", "''")
-        End If
-        Return MySqlHelper.EscapeString(strValue)
-    End Function
-
     Private Function SqlTextList(ByVal strList As String) As String
         Dim strItems() As String = strList.Split("^"c)
         For intIndex As Integer = 0 To strItems.Length - 1

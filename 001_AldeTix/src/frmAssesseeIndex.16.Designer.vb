@@ -12,7 +12,7 @@ Partial Class frmAssesseeIndex
     Friend WithEvents lnkRegisterTAN As LinkLabel
     Friend WithEvents Label45 As Label
     Friend WithEvents lblNA As Label
-    Friend WithEvents TransferAssesseeToNewGalreRenITToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TransferAssesseeToNewTaxProITToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents HideAssesseeToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents UnhideAssesseeToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents Label46 As Label

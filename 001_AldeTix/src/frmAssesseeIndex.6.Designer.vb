@@ -211,7 +211,7 @@ Partial Class frmAssesseeIndex
         '
         'picAutoBackupMouseover
         '
-        Me.picAutoBackupMouseover.BackgroundImage = My.Resources.Resources.GalreRen_Autobackup
+        Me.picAutoBackupMouseover.BackgroundImage = My.Resources.Resources.TaxPro_Autobackup
         Me.picAutoBackupMouseover.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
         Me.picAutoBackupMouseover.Location = New System.Drawing.Point(296, 13)
         Me.picAutoBackupMouseover.Margin = New System.Windows.Forms.Padding(4)

@@ -47,15 +47,6 @@ ErrPart:
         Resume ExitPart
     End Sub
 
-    ''' <summary>
-    ''' MySQL treats a backslash as an escape inside string literals, so it is doubled there. Both
-    ''' back ends need single quotes doubled.
-    ''' </summary>
-    Private Function SqlText(ByVal strValue As String) As String
-        If blnIsMySql = True Then strValue = Replace(strValue, "\", "\\")
-        Return Replace(strValue, "'", "''")
-    End Function
-
     Private Sub Populate16Traces()
         ' Any failing query or missing report section is skipped and the rest still runs. A failed
         ' GetTable leaves that table empty, so the report can render with blank parts.

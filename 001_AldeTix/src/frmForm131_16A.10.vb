@@ -100,15 +100,6 @@ Partial Public Class frmForm131_16A
     End Sub
 
     ''' <summary>
-    ''' Escapes a value for use inside a single-quoted SQL literal. On MySQL the connector's
-    ''' escaping is used; otherwise quotes are doubled, so O'Neil becomes O''Neil.
-    ''' </summary>
-    Private Function SqlText(ByVal value As String) As String
-        If blnIsMySql Then Return MySqlHelper.EscapeString(value)
-        Return Replace(value, "'", "''")
-    End Function
-
-    ''' <summary>
     ''' Val reads only the leading numeric part, so "12abc" gives 12 and an empty or non-numeric
     ''' label gives 0. Invariant culture keeps the decimal point a dot in the SQL text on any
     ''' locale.

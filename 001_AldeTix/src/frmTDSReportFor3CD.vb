@@ -76,14 +76,6 @@ Partial Public Class frmTDSReportFor3CD
 
     '---Table-IV of TDS/TCS Summary---
     Dim strSalaryComputationTable, strNonSalaryComputationTable, strTCSComputationTable, strNonResidentComputationTable As Object
-    ''' <summary>
-    ''' These are Object, not Double, so arithmetic on them depends on late-bound conversion of
-    ''' whatever was stored.
-    ''' </summary>
-    Dim dblTotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 As Object
-    Dim dblTotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5, dblAmtOfTaxDeductedOutOf6 As Object
-    Dim dblTotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7, dblAmtOfTaxDeductedOn8 As Object
-    Dim dblAmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 As Object
 
     ''' <summary>
     ''' Every control field is Nothing until InitializeComponent runs, so nothing may use them

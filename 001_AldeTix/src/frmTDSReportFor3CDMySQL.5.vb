@@ -3,10 +3,6 @@ Imports MySql.Data.MySqlClient
 Partial Public Class frmTDSReportFor3CDMySQL
     Inherits System.Windows.Forms.Form
 
-    Dim dblTotalAmtPaymentOrReceipt, dblTotalAmtOnWhichTaxRequiredToBeDeductedOutOf4, dblTotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5,
-        dblAmtOfTaxDeductedOutOf6, dblTotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7, dblAmtOfTaxDeductedOn8,
-        dblAmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 As Object
-
     Private Sub GenerateTDSReportFromReturnForm()
         On Error GoTo Err_Handler
 

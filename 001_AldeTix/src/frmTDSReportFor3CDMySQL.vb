@@ -96,13 +96,6 @@ Partial Public Class frmTDSReportFor3CDMySQL
     ''' </summary>
     Dim strSalaryComputationTable, strNonSalaryComputationTable, strTCSComputationTable, strNonResidentComputationTable As Object
 
-    Dim dblTotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 As Object
-    Dim dblTotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 As Object
-    Dim dblAmtOfTaxDeductedOutOf6 As Object
-    Dim dblTotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 As Object
-    Dim dblAmtOfTaxDeductedOn8 As Object
-    Dim dblAmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 As Object
-
     Public Sub New()
         InitializeComponent()
     End Sub
