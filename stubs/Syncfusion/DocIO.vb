@@ -1,0 +1,226 @@
+' Stand-in for Syncfusion DocIO (Syncfusion.DocIO.DLS): reads a Word document's text and tables
+' (RTF, .docx, or plain text) into sections, paragraphs and tables. No layout or rendering.
+Imports System.IO
+Imports System.IO.Compression
+Imports System.Text
+
+Namespace Syncfusion.DocIO.DLS
+    Public Enum CellMerge
+        None = 0
+        Start = 1
+        [Continue] = 2
+    End Enum
+
+    Public Class WordDocument
+        Implements IDisposable
+        Public ReadOnly Property Sections As New List(Of WSection)
+
+        Public Sub New()
+        End Sub
+
+        Public Sub New(fileName As String)
+            Dim sec As New WSection
+            Sections.Add(sec)
+            Dim head = File.ReadAllBytes(fileName)
+            If head.Length > 1 AndAlso head(0) = AscW("P"c) AndAlso head(1) = AscW("K"c) Then
+                ReadDocx(fileName, sec)
+            Else
+                Dim text = Encoding.Default.GetString(head)
+                If text.StartsWith("{\rtf") Then
+                    ReadRtf(text, sec)
+                Else
+                    For Each l In text.Replace(vbCrLf, vbLf).Split(ChrW(10))
+                        sec.Paragraphs.Add(New WParagraph With {.Text = l})
+                    Next
+                End If
+            End If
+        End Sub
+
+        ''' <summary>All paragraphs in order, table rows given as one line of cells joined by " | ".</summary>
+        Friend Function Lines() As List(Of String)
+            Dim r As New List(Of String)
+            For Each s In Sections
+                For Each b In s.Body
+                    If TypeOf b Is WParagraph Then
+                        r.Add(CType(b, WParagraph).Text)
+                    Else
+                        For Each row In CType(b, WTable).Rows
+                            r.Add(String.Join(" | ", row.Cells.Select(Function(c) String.Join(" ", c.Paragraphs.Select(Function(p) p.Text)))))
+                        Next
+                    End If
+                Next
+            Next
+            Return r
+        End Function
+
+        Private Shared Sub ReadDocx(fileName As String, sec As WSection)
+            Dim w As XNamespace = "http://schemas.openxmlformats.org/wordprocessingml/2006/main"
+            Dim para = Function(p As XElement) New WParagraph With {
+                .Text = String.Concat(p.Descendants(w + "t").Select(Function(t) t.Value)),
+                .BreakCharacterFormat = New WCharacterFormat With {.Bold = p.Descendants(w + "b").Any(), .Italic = p.Descendants(w + "i").Any()}}
+            Using z = ZipFile.OpenRead(fileName), s = z.GetEntry("word/document.xml").Open()
+                Dim body = XDocument.Load(s).Root.Element(w + "body")
+                For Each el In body.Elements()
+                    If el.Name = w + "p" Then
+                        sec.Paragraphs.Add(para(el))
+                    ElseIf el.Name = w + "tbl" Then
+                        Dim t As New WTable
+                        For Each tr In el.Elements(w + "tr")
+                            Dim row As New WTableRow
+                            For Each tc In tr.Elements(w + "tc")
+                                Dim cell As New WTableCell
+                                cell.Paragraphs.AddRange(tc.Elements(w + "p").Select(para))
+                                Dim hm = tc.Descendants(w + "hMerge").FirstOrDefault()
+                                If hm IsNot Nothing Then cell.CellFormat.HorizontalMerge = If(CStr(hm.Attribute(w + "val")) = "restart", CellMerge.Start, CellMerge.Continue)
+                                row.Cells.Add(cell)
+                            Next
+                            t.Rows.Add(row)
+                        Next
+                        sec.Tables.Add(t)
+                    End If
+                Next
+            End Using
+        End Sub
+
+        ''' <summary>Text, paragraphs (\par), table cells (\cell) and rows (\row), bold/italic/size of each paragraph's first run.</summary>
+        Private Shared Sub ReadRtf(rtf As String, sec As WSection)
+            Dim skip As New Stack(Of Boolean), skipping = False, i = 0
+            Dim sb As New StringBuilder, fmt As New WCharacterFormat, inTable = False
+            Dim table As WTable = Nothing, row As WTableRow = Nothing, cell As WTableCell = Nothing
+            Dim endPara = Sub()
+                              Dim p As New WParagraph With {.Text = sb.ToString(), .BreakCharacterFormat = fmt}
+                              sb.Clear() : fmt = New WCharacterFormat With {.Bold = fmt.Bold, .Italic = fmt.Italic, .FontSize = fmt.FontSize}
+                              If inTable Then
+                                  If cell Is Nothing Then cell = New WTableCell
+                                  cell.Paragraphs.Add(p)
+                              Else
+                                  sec.Paragraphs.Add(p)
+                              End If
+                          End Sub
+            While i < rtf.Length
+                Dim ch = rtf(i)
+                If ch = "{"c Then
+                    skip.Push(skipping) : i += 1
+                    If rtf.Substring(i).StartsWith("\*") Then skipping = True
+                ElseIf ch = "}"c Then
+                    skipping = If(skip.Count > 0, skip.Pop(), False) : i += 1
+                ElseIf ch = "\"c Then
+                    Dim m = System.Text.RegularExpressions.Regex.Match(rtf.Substring(i, Math.Min(40, rtf.Length - i)), "^\\([a-z]+)(-?\d+)? ?|^\\'([0-9a-fA-F]{2})|^\\(.)")
+                    i += m.Length
+                    If skipping Then Continue While
+                    Dim word = m.Groups(1).Value, num = m.Groups(2).Value
+                    If m.Groups(3).Success Then
+                        sb.Append(Encoding.Default.GetString({Convert.ToByte(m.Groups(3).Value, 16)}))
+                    ElseIf m.Groups(4).Success Then
+                        sb.Append(If(m.Groups(4).Value = "~", " ", m.Groups(4).Value))
+                    Else
+                        Select Case word
+                            Case "fonttbl", "colortbl", "stylesheet", "info", "pict", "header", "footer" : skipping = True
+                            Case "u" : sb.Append(ChrW(CInt(num) And &HFFFF)) : If i < rtf.Length AndAlso rtf(i) = "?"c Then i += 1
+                            Case "par", "line" : endPara()
+                            Case "tab" : sb.Append(vbTab)
+                            Case "intbl" : inTable = True
+                            Case "b" : fmt.Bold = num <> "0"
+                            Case "i" : fmt.Italic = num <> "0"
+                            Case "fs" : fmt.FontSize = CSng(Val(num)) / 2
+                            Case "clmgf" : If row Is Nothing Then row = New WTableRow
+                            Case "cell"
+                                If sb.Length > 0 OrElse cell Is Nothing Then endPara()
+                                If row Is Nothing Then row = New WTableRow
+                                row.Cells.Add(cell) : cell = Nothing
+                            Case "row"
+                                If table Is Nothing Then table = New WTable : sec.Tables.Add(table)
+                                If row IsNot Nothing Then table.Rows.Add(row)
+                                row = Nothing
+                            Case "pard" : If inTable AndAlso row Is Nothing AndAlso table IsNot Nothing Then table = Nothing
+                                inTable = False
+                        End Select
+                    End If
+                ElseIf ch = vbCr OrElse ch = vbLf Then
+                    i += 1
+                Else
+                    If Not skipping Then sb.Append(ch)
+                    i += 1
+                End If
+            End While
+            If sb.Length > 0 Then endPara()
+        End Sub
+
+        Public Sub Close()
+            Sections.Clear()
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Close()
+        End Sub
+    End Class
+
+    Public Class WSection
+        ''' <summary>Paragraphs and tables in document order.</summary>
+        Friend ReadOnly Body As New List(Of Object)
+        Public ReadOnly Property Paragraphs As New BodyList(Of WParagraph)(Body)
+        Public ReadOnly Property Tables As New BodyList(Of WTable)(Body)
+    End Class
+
+    ''' <summary>The paragraphs or the tables of a section, kept in the section's body order too.</summary>
+    Public Class BodyList(Of T)
+        Implements IEnumerable(Of T)
+        Private ReadOnly _body As List(Of Object)
+
+        Friend Sub New(body As List(Of Object))
+            _body = body
+        End Sub
+
+        Friend Sub Add(item As T)
+            _body.Add(item)
+        End Sub
+
+        Default Public ReadOnly Property Item(index As Integer) As T
+            Get
+                Return _body.OfType(Of T)()(index)
+            End Get
+        End Property
+
+        Public ReadOnly Property Count As Integer
+            Get
+                Return _body.OfType(Of T)().Count()
+            End Get
+        End Property
+
+        Public Function GetEnumerator() As IEnumerator(Of T) Implements IEnumerable(Of T).GetEnumerator
+            Return _body.OfType(Of T)().ToList().GetEnumerator()
+        End Function
+
+        Private Function GetEnumerator1() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return GetEnumerator()
+        End Function
+    End Class
+
+    Public Class WTable
+        Public ReadOnly Property Rows As New List(Of WTableRow)
+    End Class
+
+    Public Class WTableRow
+        Public ReadOnly Property Cells As New List(Of WTableCell)
+    End Class
+
+    Public Class WTableCell
+        Public ReadOnly Property Paragraphs As New List(Of WParagraph)
+        Public ReadOnly Property CellFormat As New CellFormat
+    End Class
+
+    Public Class CellFormat
+        Public Property HorizontalMerge As CellMerge
+    End Class
+
+    Public Class WParagraph
+        Public Property Text As String = ""
+        Public Property BreakCharacterFormat As New WCharacterFormat
+    End Class
+
+    Public Class WCharacterFormat
+        Public Property Bold As Boolean
+        Public Property Italic As Boolean
+        Public Property FontSize As Single = 10
+    End Class
+End Namespace
