@@ -419,7 +419,7 @@ L1:
             On Error GoTo L0
 
             If UCase(Microsoft.VisualBasic.Right(foundFile, 3)) = UCase("pdf") Then
-                Dim strSplit As Object = Split(foundFile, "\")
+                Dim strSplit As Object = Split(foundFile, Path.DirectorySeparatorChar)
                 strMergeFileList(FCntFile) = strSplit(strSplit.length - 1)
 
                 tmpstr = "Signing " & foundFile & " in progress..."
@@ -666,6 +666,7 @@ L0:
 
                 stamper.Close()
                 stamper.Dispose()
+                MakeFile.Close() ' the served port's signing leaves the output stream open
                 ' The next page is signed from the file just written, so its signature covers all
                 ' earlier ones.
                 readerToSign = New PdfReader(SignedCertificate.Substring(0, SignedCertificate.Length - 4) & page.ToString & ".pdf")
@@ -764,6 +765,7 @@ L0:
                     MakeSignature.SignDetached(appearance, externalSignature, chainCertificates, Nothing, Nothing, Nothing, 0, CryptoStandard.CMS)
 
                     stamper.Close()
+                    MakeFile.Close()
                     Exit For
                 End If
             End If

@@ -1,0 +1,177 @@
+' Drives frmMerge as a user would: fills its folder boxes, ticks its boxes and presses its buttons.
+Imports System.Security.Cryptography.X509Certificates
+Imports Org.BouncyCastle.Asn1.X509
+Imports Org.BouncyCastle.Crypto
+Imports Org.BouncyCastle.Crypto.Generators
+Imports Org.BouncyCastle.Crypto.Operators
+Imports Org.BouncyCastle.Math
+Imports Org.BouncyCastle.Pkcs
+Imports Org.BouncyCastle.Security
+Imports WindowsApplication1
+
+Public Class MergeTests
+    Implements IDisposable
+
+    Private ReadOnly root As String = Path.Combine(Path.GetTempPath(), "merge16-" & Guid.NewGuid().ToString("N"))
+    Private form As frmMerge
+
+    Public Sub New()
+        Ui.Messages.Clear()
+        Ui.Answers.Clear()
+        Ui.DialogHandler = Nothing
+        form = Ui.Run(Function()
+                          Dim f As New frmMerge()
+                          f.Show()
+                          Return f
+                      End Function)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Ui.DialogHandler = Nothing
+        Ui.Run(Sub() form.Dispose())
+        If Directory.Exists(root) Then Directory.Delete(root, True)
+    End Sub
+
+    Private Function Folder(name As String) As String
+        Dim p = Path.Combine(root, name)
+        Directory.CreateDirectory(p)
+        Return p
+    End Function
+
+    ''' <summary>Writes a PDF of the given number of pages, each page saying where it came from.</summary>
+    Private Shared Sub MakePdf(file As String, pages As Integer)
+        Dim doc As New Document(PageSize.A4)
+        PdfWriter.GetInstance(doc, New FileStream(file, FileMode.Create))
+        doc.Open()
+        For i = 1 To pages
+            If i > 1 Then doc.NewPage()
+            doc.Add(New Paragraph(Path.GetFileName(file) & " page " & i))
+        Next
+        doc.Close()
+    End Sub
+
+    Private Shared Function PageCount(file As String) As Integer
+        Dim r As New PdfReader(file)
+        PageCount = r.NumberOfPages
+        r.Close()
+    End Function
+
+    Private Sub SetText(name As String, value As String)
+        Ui.Run(Sub() form.Controls.Find(name, True)(0).Text = value)
+    End Sub
+
+    Private Sub Press(name As String)
+        Ui.Run(Sub() CType(form.Controls.Find(name, True)(0), Button).PerformClick())
+    End Sub
+
+    ''' <summary>Part-A, Part-B and 12BA folders with two PANs that match and one that does not.</summary>
+    Private Function FillFolders() As String
+        Dim a = Folder("PartA"), b = Folder("PartB"), ba = Folder("12BA"), merged = Folder("Merged")
+        MakePdf(Path.Combine(a, "AAAPA1111A_PartA.pdf"), 1)
+        MakePdf(Path.Combine(a, "BBBPB2222B_PartA.pdf"), 2)
+        MakePdf(Path.Combine(a, "CCCPC3333C_PartA.pdf"), 1)
+        MakePdf(Path.Combine(b, "AAAPA1111A_PartB.pdf"), 2)
+        MakePdf(Path.Combine(b, "BBBPB2222B_PartB.pdf"), 1)
+        MakePdf(Path.Combine(ba, "Form12BA_AAAPA1111A.pdf"), 1)
+        SetText("txtPartA", a)
+        SetText("txtPartB", b)
+        SetText("txt12BAPath", ba)
+        SetText("txtMergeForm16", merged)
+        Return merged
+    End Function
+
+    <Fact>
+    Public Sub CreateMergedForm16_WritesOneFilePerMatchedPan()
+        Dim merged = FillFolders()
+
+        Press("btnCreateMergeForm16")
+
+        Assert.Contains("Form 16 Merge Successfully", Ui.Messages)
+        Assert.Equal(4, PageCount(Path.Combine(merged, "AAAPA1111A.pdf")))
+        Assert.Equal(3, PageCount(Path.Combine(merged, "BBBPB2222B.pdf")))
+        Assert.False(File.Exists(Path.Combine(merged, "CCCPC3333C.pdf")))
+    End Sub
+
+    <Fact>
+    Public Sub DigitallySign_SignsEveryPageOfEveryMergedFile()
+        Dim merged = FillFolders()
+        Dim signed = Folder("Signed")
+        Dim cert = MakeCertificate("Form16 Test Signer")
+        Ui.DialogHandler = Function(f)
+                               Dim list = f.Controls.OfType(Of ListBox)().Single()
+                               list.SelectedIndex = list.Items.Cast(Of String)().ToList().FindIndex(Function(t) t.Contains(cert.Thumbprint))
+                               f.DialogResult = DialogResult.OK
+                               Return True
+                           End Function
+        Install(cert, True)
+        Try
+            SetText("txtSignedPath", signed)
+            Ui.Run(Sub() CType(form.Controls.Find("chkDigitallySign", True)(0), CheckBox).Checked = True)
+
+            Press("btnCreateMergeForm16")
+        Finally
+            Install(cert, False)
+        End Try
+
+        Dim status = Ui.Run(Function() form.Controls.Find("txtStatus", True)(0).Text)
+        Assert.True(status.Contains("2 file(s) signed successfully."), status & String.Join(" | ", Ui.Messages))
+        For Each pan In {"AAAPA1111A", "BBBPB2222B"}
+            Dim r As New PdfReader(Path.Combine(signed, pan & ".pdf"))
+            Dim names = r.AcroFields.GetSignatureNames()
+            Assert.Equal(r.NumberOfPages, names.Count)
+            Assert.All(names, Sub(n) Assert.True(r.AcroFields.VerifySignature(n).Verify()))
+            Assert.True(r.AcroFields.SignatureCoversWholeDocument(names.Last()))
+            r.Close()
+        Next
+        Assert.Empty(Directory.GetFiles(signed).Where(Function(f) Not f.EndsWith("A.pdf") AndAlso Not f.EndsWith("B.pdf")))
+    End Sub
+
+    ''' <summary>
+    ''' Puts the certificate with its private key in the user's personal store, the one the utility
+    ''' opens, and trusts it as a root, as Mono keeps them (certmgr -add / -importKey, cert-sync):
+    ''' the key in a key container named by Mono's certificate hash, the root in the user's new-format Trust
+    ''' store that Mono's X509Certificate2.Verify reads. With add False, takes them out again.
+    ''' </summary>
+    Private Shared Sub Install(cert As X509Certificate2, add As Boolean)
+        Dim my As New X509Store(StoreLocation.CurrentUser)
+        my.Open(OpenFlags.ReadWrite)
+        Dim monoSecurity = System.Reflection.Assembly.Load("Mono.Security, Version=4.0.0.0, Culture=neutral, PublicKeyToken=0738eb9f132ed756")
+        Dim trust As Object = monoSecurity.GetType("Mono.Security.X509.X509StoreManager").GetProperty("NewCurrentUser").GetValue(Nothing).TrustedRoot
+        Dim monoCert As Object = Activator.CreateInstance(monoSecurity.GetType("Mono.Security.X509.X509Certificate"), cert.RawData)
+        Dim container = BitConverter.ToString(monoCert.Hash).Replace("-", "")
+        Dim key As New System.Security.Cryptography.RSACryptoServiceProvider(New System.Security.Cryptography.CspParameters With {.KeyContainerName = container})
+        If add Then
+            my.Add(cert)
+            key.ImportParameters(CType(cert.PrivateKey, System.Security.Cryptography.RSA).ExportParameters(True))
+            key.PersistKeyInCsp = True
+            trust.Import(monoCert)
+        Else
+            my.Remove(cert)
+            key.PersistKeyInCsp = False
+            trust.Remove(monoCert)
+        End If
+        key.Dispose()
+        my.Close()
+    End Sub
+
+    ''' <summary>A self-signed RSA certificate with its private key, made as a PFX.</summary>
+    Private Shared Function MakeCertificate(cn As String) As X509Certificate2
+        Dim gen As New RsaKeyPairGenerator()
+        gen.Init(New KeyGenerationParameters(New SecureRandom(), 2048))
+        Dim keys = gen.GenerateKeyPair()
+        Dim name As New X509Name("CN=" & cn)
+        Dim cg As New Org.BouncyCastle.X509.X509V3CertificateGenerator()
+        cg.SetSerialNumber(BigInteger.ValueOf(DateTime.Now.Ticks))
+        cg.SetIssuerDN(name)
+        cg.SetSubjectDN(name)
+        cg.SetNotBefore(DateTime.UtcNow.AddDays(-1))
+        cg.SetNotAfter(DateTime.UtcNow.AddDays(30))
+        cg.SetPublicKey(keys.Public)
+        Dim bc = cg.Generate(New Asn1SignatureFactory("SHA256WithRSA", keys.Private))
+        Dim pfx = New Pkcs12StoreBuilder().Build()
+        pfx.SetKeyEntry("signer", New AsymmetricKeyEntry(keys.Private), {New X509CertificateEntry(bc)})
+        Dim ms As New MemoryStream()
+        pfx.Save(ms, "test".ToCharArray(), New SecureRandom())
+        Return New X509Certificate2(ms.ToArray(), "test", X509KeyStorageFlags.Exportable Or X509KeyStorageFlags.PersistKeySet)
+    End Function
+End Class
