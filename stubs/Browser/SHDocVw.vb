@@ -13,11 +13,6 @@ Namespace SHDocVw
     Public Class InternetExplorer
         Public Property Visible As Boolean
         Public Property AddressBar As Boolean = True
-        Public Property StatusBar As Boolean = True
-        Public Property ToolBar As Integer = 1
-        Public Property MenuBar As Boolean = True
-        Public Property Resizable As Boolean = True
-        Public Property Silent As Boolean
         Public Property Left As Integer
         Public Property Top As Integer
         Public Property Width As Integer = 800
@@ -25,7 +20,6 @@ Namespace SHDocVw
         Public ReadOnly Property Busy As Boolean
         Public ReadOnly Property ReadyState As tagREADYSTATE = tagREADYSTATE.READYSTATE_UNINITIALIZED
         Public ReadOnly Property LocationURL As String = ""
-        Public ReadOnly Property LocationName As String = ""
         Public ReadOnly Property Document As Object = New mshtml.HTMLDocument
 
         Public Sub New()
@@ -35,7 +29,6 @@ Namespace SHDocVw
         Public Sub Navigate(URL As String, Optional ByRef Flags As Object = Nothing, Optional ByRef TargetFrameName As Object = Nothing,
                             Optional ByRef PostData As Object = Nothing, Optional ByRef Headers As Object = Nothing)
             _LocationURL = URL
-            _LocationName = URL
             _Document = New mshtml.HTMLDocument(URL)
             _ReadyState = tagREADYSTATE.READYSTATE_COMPLETE
         End Sub
@@ -43,9 +36,6 @@ Namespace SHDocVw
         Public Sub Navigate2(ByRef URL As Object, Optional ByRef Flags As Object = Nothing, Optional ByRef TargetFrameName As Object = Nothing,
                              Optional ByRef PostData As Object = Nothing, Optional ByRef Headers As Object = Nothing)
             Navigate(CStr(URL))
-        End Sub
-
-        Public Sub Refresh()
         End Sub
 
         Public Sub [Stop]()
@@ -69,16 +59,6 @@ Namespace SHDocVw
     Public Class ShellWindows
         Implements IEnumerable
         Friend Shared ReadOnly Open As New List(Of InternetExplorer)
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return Open.Count
-            End Get
-        End Property
-
-        Public Function Item(Optional index As Object = 0) As Object
-            Return Open(CInt(index))
-        End Function
 
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return Open.ToArray().GetEnumerator()

@@ -1,28 +1,19 @@
 ' Stand-in for Internet Explorer's mshtml document library. No page is loaded here: a document holds
-' the elements the code asks for by id or form, each keeping the values and attributes set on it.
+' the elements the code asks for by id or form, each keeping the values set on it.
 Namespace mshtml
     Public Interface IHTMLElement
-        Property id As String
         Property innerText As String
-        Property innerHTML As String
-        Property outerHTML As String
-        Property className As String
-        ReadOnly Property tagName As String
         Sub setAttribute(strAttributeName As String, AttributeValue As Object, Optional lFlags As Integer = 1)
-        Function getAttribute(strAttributeName As String, Optional lFlags As Integer = 0) As Object
         Sub click()
     End Interface
 
     Public Interface IHTMLElementCollection
         Inherits IEnumerable
-        ReadOnly Property length As Integer
-        Function item(Optional name As Object = Nothing, Optional index As Object = Nothing) As Object
     End Interface
 
     Public Interface IHTMLDocument3
         Function getElementById(v As String) As IHTMLElement
         Function getElementsByName(v As String) As IHTMLElementCollection
-        Function getElementsByTagName(v As String) As IHTMLElementCollection
     End Interface
 
     Public Interface DispHTMLDocument
@@ -36,10 +27,8 @@ Namespace mshtml
         Private ReadOnly _elements As New List(Of HTMLGenericElementClass)
 
         Public ReadOnly Property url As String = ""
-        Public Property title As String = ""
-        Public ReadOnly Property body As New HTMLGenericElementClass("body")
+        Public ReadOnly Property body As New HTMLGenericElementClass("BODY")
         Public ReadOnly Property parentWindow As New HTMLWindow2Class
-        Public ReadOnly Property readyState As String = "complete"
 
         Public Sub New()
         End Sub
@@ -51,7 +40,7 @@ Namespace mshtml
         ''' <summary>The element with this id; one is made (and kept) when the document has none.</summary>
         Public Function getElementById(v As String) As IHTMLElement Implements IHTMLDocument3.getElementById, DispHTMLDocument.getElementById
             Dim e = _elements.FirstOrDefault(Function(x) String.Equals(x.id, v, StringComparison.OrdinalIgnoreCase))
-            If e Is Nothing Then e = New HTMLGenericElementClass("input") With {.id = v, .name = v} : _elements.Add(e)
+            If e Is Nothing Then e = New HTMLGenericElementClass With {.id = v, .name = v} : _elements.Add(e)
             Return e
         End Function
 
@@ -59,7 +48,7 @@ Namespace mshtml
             Return New HTMLElementCollectionClass(_elements.Where(Function(x) String.Equals(x.name, v, StringComparison.OrdinalIgnoreCase)))
         End Function
 
-        Public Function getElementsByTagName(v As String) As IHTMLElementCollection Implements IHTMLDocument3.getElementsByTagName, DispHTMLDocument.getElementsByTagName
+        Public Function getElementsByTagName(v As String) As IHTMLElementCollection Implements DispHTMLDocument.getElementsByTagName
             Return New HTMLElementCollectionClass(_elements.Where(Function(x) String.Equals(x.tagName, v, StringComparison.OrdinalIgnoreCase)))
         End Function
 
@@ -71,7 +60,7 @@ Namespace mshtml
 
         ''' <summary>The forms, made on first use by index or name.</summary>
         Public ReadOnly Property forms As New HTMLElementCollectionClass(New List(Of HTMLGenericElementClass),
-                                                                         Function(n) New HTMLGenericElementClass("form") With {.name = n, .id = n})
+                                                                         Function(n) New HTMLGenericElementClass("FORM") With {.name = n, .id = n})
     End Class
 
     Public Class HTMLWindow2Class
@@ -90,12 +79,6 @@ Namespace mshtml
             _make = make
         End Sub
 
-        Public ReadOnly Property length As Integer Implements IHTMLElementCollection.length
-            Get
-                Return _items.Count
-            End Get
-        End Property
-
         ''' <summary>An element by index, id or name; where the collection makes elements, a missing one is made.</summary>
         Default Public ReadOnly Property Items(name As Object) As Object
             Get
@@ -103,7 +86,7 @@ Namespace mshtml
             End Get
         End Property
 
-        Public Function item(Optional name As Object = Nothing, Optional index As Object = Nothing) As Object Implements IHTMLElementCollection.item
+        Public Function item(Optional name As Object = Nothing) As Object
             If TypeOf name Is String Then
                 Dim e = _items.FirstOrDefault(Function(x) String.Equals(x.id, CStr(name), StringComparison.OrdinalIgnoreCase) OrElse
                                                           String.Equals(x.name, CStr(name), StringComparison.OrdinalIgnoreCase))
@@ -124,39 +107,27 @@ Namespace mshtml
 
     Public Class HTMLGenericElementClass
         Implements IHTMLElement
-        Private ReadOnly _attributes As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
-
-        Public Property id As String = "" Implements IHTMLElement.id
+        Public Property id As String = ""
         Public Property innerText As String = "" Implements IHTMLElement.innerText
-        Public Property innerHTML As String = "" Implements IHTMLElement.innerHTML
-        Public Property outerHTML As String = "" Implements IHTMLElement.outerHTML
-        Public Property className As String = "" Implements IHTMLElement.className
-        Public ReadOnly Property tagName As String Implements IHTMLElement.tagName
+        Public Property innerHTML As String = ""
+        Public ReadOnly Property tagName As String
         Public Property name As String = ""
         Public Property value As String = ""
         Public Property checked As Boolean
         Public Property disabled As Boolean
         Public Property selectedIndex As Integer = -1
         Public Property onchange As Object
-        Public Property onclick As Object
         ''' <summary>The controls of a form element, made on first use.</summary>
         Public ReadOnly Property elements As New HTMLElementCollectionClass(New List(Of HTMLGenericElementClass),
-                                                                            Function(n) New HTMLGenericElementClass("input") With {.name = n, .id = n})
+                                                                            Function(n) New HTMLGenericElementClass With {.name = n, .id = n})
 
-        Public Sub New(tagName As String)
-            _tagName = tagName.ToUpperInvariant()
+        Public Sub New(Optional tagName As String = "INPUT")
+            _tagName = tagName
         End Sub
 
         Public Sub setAttribute(strAttributeName As String, AttributeValue As Object, Optional lFlags As Integer = 1) Implements IHTMLElement.setAttribute
             If String.Equals(strAttributeName, "value", StringComparison.OrdinalIgnoreCase) Then value = Convert.ToString(AttributeValue)
-            _attributes(strAttributeName) = AttributeValue
         End Sub
-
-        Public Function getAttribute(strAttributeName As String, Optional lFlags As Integer = 0) As Object Implements IHTMLElement.getAttribute
-            If String.Equals(strAttributeName, "value", StringComparison.OrdinalIgnoreCase) Then Return value
-            Dim v As Object = Nothing
-            Return If(_attributes.TryGetValue(strAttributeName, v), v, Nothing)
-        End Function
 
         Public Sub click() Implements IHTMLElement.click
         End Sub
@@ -166,12 +137,5 @@ Namespace mshtml
 
         Public Sub blur()
         End Sub
-
-        Public Sub submit()
-        End Sub
-
-        Public Function FireEvent(bstrEventName As String, Optional pvarEventObject As Object = Nothing) As Boolean
-            Return True
-        End Function
     End Class
 End Namespace

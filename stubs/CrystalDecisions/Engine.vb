@@ -14,19 +14,14 @@ Namespace CrystalDecisions.CrystalReports.Engine
         Private ReadOnly _parameters As New List(Of KeyValuePair(Of String, Object))
         Private ReadOnly _subreports As New Dictionary(Of String, ReportDocument)(StringComparer.OrdinalIgnoreCase)
 
-        Public ReadOnly Property FileName As String = ""
-        Public ReadOnly Property Name As String = ""
-        Public ReadOnly Property IsLoaded As Boolean
+        Private _name As String = ""
         Public ReadOnly Property ReportDefinition As New ReportDefinition
         Public ReadOnly Property PrintOptions As New PrintOptions
         Public ReadOnly Property ExportOptions As New ExportOptions
-        Public ReadOnly Property UserName As String = ""
 
         ''' <summary>Keeps the path; a missing .rpt does not stop the later export.</summary>
         Public Sub Load(filename As String, Optional openMethod As OpenReportMethod = OpenReportMethod.OpenReportByDefault)
-            _FileName = filename
-            _Name = Path.GetFileNameWithoutExtension(Replace(filename, "\", "/"))
-            _IsLoaded = True
+            _name = Path.GetFileNameWithoutExtension(Replace(filename, "\", "/"))
         End Sub
 
         Public Sub SetDataSource(dataSource As Object)
@@ -49,27 +44,22 @@ Namespace CrystalDecisions.CrystalReports.Engine
             _parameters.Add(New KeyValuePair(Of String, Object)(name, val))
         End Sub
 
+        ''' <summary>There is no database connection of the report's own; its data come from SetDataSource.</summary>
         Public Sub SetDatabaseLogon(user As String, password As String)
-            _UserName = user
         End Sub
 
         Public Function OpenSubreport(subreportName As String) As ReportDocument
             Dim s As ReportDocument = Nothing
             If Not _subreports.TryGetValue(subreportName, s) Then
-                s = New ReportDocument With {._Name = subreportName, ._FileName = subreportName, ._IsLoaded = True}
+                s = New ReportDocument With {._name = subreportName}
                 _subreports(subreportName) = s
             End If
             Return s
         End Function
 
+        ''' <summary>PDF, or for Word an RTF document (which Word opens) with the same values.</summary>
         Public Sub ExportToDisk(formatType As ExportFormatType, fileName As String)
-            Dim dir = Path.GetDirectoryName(fileName)
-            If dir <> "" Then Directory.CreateDirectory(dir)
-            Select Case formatType
-                Case ExportFormatType.PortableDocFormat : WritePdf(fileName)
-                Case ExportFormatType.WordForWindows, ExportFormatType.RichText : WriteRtf(fileName)
-                Case Else : File.WriteAllLines(fileName, Lines())
-            End Select
+            If formatType = ExportFormatType.PortableDocFormat Then WritePdf(fileName) Else WriteRtf(fileName)
         End Sub
 
         ''' <summary>Exports to the disk file named in ExportOptions.DestinationOptions.</summary>
@@ -81,7 +71,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
         Public Sub PrintToPrinter(nCopies As Integer, collated As Boolean, startPageN As Integer, endPageN As Integer)
             Dim all = Lines(), i = 0
             Using pd As New System.Drawing.Printing.PrintDocument, f As New System.Drawing.Font("Arial", 9)
-                pd.DocumentName = If(_Name = "", "Report", _Name)
+                pd.DocumentName = If(_name = "", "Report", _name)
                 pd.PrinterSettings.Copies = CShort(Math.Max(1, nCopies))
                 pd.PrinterSettings.Collate = collated
                 pd.DefaultPageSettings.Landscape = (PrintOptions.PaperOrientation = PaperOrientation.Landscape)
@@ -100,7 +90,6 @@ Namespace CrystalDecisions.CrystalReports.Engine
 
         Public Sub Close()
             _tables.Clear()
-            _IsLoaded = False
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
@@ -108,9 +97,9 @@ Namespace CrystalDecisions.CrystalReports.Engine
         End Sub
 
         ''' <summary>The kept values as text lines: name, parameters, text objects, data rows, subreports.</summary>
-        Public Function Lines() As List(Of String)
+        Friend Function Lines() As List(Of String)
             Dim r As New List(Of String)
-            If _Name <> "" Then r.Add(_Name)
+            If _name <> "" Then r.Add(_name)
             For Each p In _parameters
                 r.Add(p.Key & ": " & Convert.ToString(p.Value))
             Next
@@ -126,7 +115,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
                 Next
             Next
             For Each s In _subreports.Values
-                If ReportDefinition.ReportObjects.All.Any(Function(o) String.Equals(o.Name, s.Name, StringComparison.OrdinalIgnoreCase) AndAlso Not ReportDefinition.Shows(o)) Then Continue For
+                If ReportDefinition.ReportObjects.All.Any(Function(o) String.Equals(o.Name, s._name, StringComparison.OrdinalIgnoreCase) AndAlso Not ReportDefinition.Shows(o)) Then Continue For
                 r.Add("")
                 r.AddRange(s.Lines())
             Next
@@ -137,8 +126,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
         End Function
 
         Private Sub WritePdf(fileName As String)
-            Dim size As Rectangle = If(PrintOptions.PaperSize = PaperSize.PaperLetter, PageSize.Letter,
-                                       If(PrintOptions.PaperSize = PaperSize.PaperLegal, PageSize.Legal, PageSize.A4))
+            Dim size As Rectangle = PageSize.A4
             If PrintOptions.PaperOrientation = PaperOrientation.Landscape Then size = size.Rotate()
             Dim m = PrintOptions.PageMargins
             Using fs As New FileStream(fileName, FileMode.Create)
@@ -209,12 +197,6 @@ Namespace CrystalDecisions.CrystalReports.Engine
             End Get
         End Property
 
-        Public ReadOnly Property Count As Integer
-            Get
-                Return All.Count
-            End Get
-        End Property
-
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return All.GetEnumerator()
         End Function
@@ -233,7 +215,6 @@ Namespace CrystalDecisions.CrystalReports.Engine
     Public Class SectionFormat
         Public Property EnableSuppress As Boolean
         Public Property EnableNewPageBefore As Boolean
-        Public Property EnableNewPageAfter As Boolean
     End Class
 
     Public Class ReportObjects
@@ -249,12 +230,6 @@ Namespace CrystalDecisions.CrystalReports.Engine
                     Return o
                 End If
                 Return All(CInt(index))
-            End Get
-        End Property
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return All.Count
             End Get
         End Property
 

@@ -2,8 +2,6 @@
 Namespace CrystalDecisions.Shared
     Public Enum PaperSize
         DefaultPaperSize = 0
-        PaperLetter = 1
-        PaperLegal = 5
         PaperA4 = 9
     End Enum
 
@@ -15,20 +13,14 @@ Namespace CrystalDecisions.Shared
 
     Public Enum OpenReportMethod
         OpenReportByDefault = 0
-        OpenReportByTempCopy = 1
     End Enum
 
     Public Enum ExportFormatType
-        NoFormat = 0
-        CrystalReport = 1
-        RichText = 2
         WordForWindows = 3
-        Excel = 4
         PortableDocFormat = 5
     End Enum
 
     Public Enum ExportDestinationType
-        NoDestination = 0
         DiskFile = 1
     End Enum
 
@@ -47,10 +39,8 @@ Namespace CrystalDecisions.Shared
         Public Property DiskFileName As String
     End Class
 
+    ''' <summary>Page range options, which the stand-in does not use: it writes the whole report.</summary>
     Public Class PdfRtfWordFormatOptions
-        Public Property FirstPageNumber As Integer = 1
-        Public Property LastPageNumber As Integer
-        Public Property UsePageRange As Boolean
     End Class
 
     Public Class ExportOptions

@@ -10,7 +10,7 @@ Namespace CrystalDecisions.Windows.Forms
         Private ReadOnly _print As New ToolStripButton("Print")
         Private ReadOnly _export As New ToolStripButton("Export")
         Private ReadOnly _text As New TextBox With {.Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Both,
-                                                   .WordWrap = False, .Dock = DockStyle.Fill, .BackColor = Color.White}
+                                                   .WordWrap = False, .Dock = DockStyle.Fill, .BackColor = Color.White, .TabStop = False}
         Private _source As Object
 
         Public Property ActiveViewIndex As Integer = -1
@@ -22,8 +22,8 @@ Namespace CrystalDecisions.Windows.Forms
             _bar.Items.AddRange({_print, _export})
             Controls.Add(_text)
             Controls.Add(_bar)
-            AddHandler _print.Click, Sub() PrintReport()
-            AddHandler _export.Click, Sub() ExportReport()
+            AddHandler _print.Click, Sub() Report(AddressOf PrintReport)
+            AddHandler _export.Click, Sub() Report(AddressOf ExportReport)
         End Sub
 
         Public Property ShowPrintButton As Boolean
@@ -54,9 +54,18 @@ Namespace CrystalDecisions.Windows.Forms
             End Set
         End Property
 
+        Private Shared Sub Report(action As Action)
+            Try
+                action()
+            Catch ex As Exception
+                MessageBox.Show(ex.Message)
+            End Try
+        End Sub
+
         Public Sub RefreshReport()
             Dim doc = TryCast(_source, ReportDocument)
             _text.Lines = If(doc Is Nothing, New String() {}, doc.Lines().ToArray())
+            _text.Select(0, 0)
         End Sub
 
         Public Sub PrintReport()

@@ -27,25 +27,16 @@ Namespace Microsoft.Office.Interop.Excel
     End Enum
 
     Public Class Application
-        Public Property Visible As Boolean
         Public Property ScreenUpdating As Boolean = True
         Public Property DisplayAlerts As Boolean = True
         Public Property EnableEvents As Boolean = True
         Public Property Calculation As XlCalculation = XlCalculation.xlCalculationAutomatic
         Public ReadOnly Property Workbooks As New Workbooks
-
-        Public Sub Quit()
-            Workbooks.Items.Clear()
-        End Sub
     End Class
 
     Public Class Workbooks
-        Implements IEnumerable
-        Friend ReadOnly Items As New List(Of Workbook)
-
         ''' <summary>Reads the file (xls, xlsx, csv) through ExcelDataReader.</summary>
-        Public Function Open(Filename As String, Optional UpdateLinks As Object = Nothing, Optional [ReadOnly] As Object = Nothing,
-                             Optional Format As Object = Nothing, Optional Password As Object = Nothing) As Workbook
+        Public Function Open(Filename As String) As Workbook
             Dim wb As New Workbook With {.FullName = Filename}
             Using fs = File.Open(Filename, FileMode.Open, FileAccess.Read, FileShare.ReadWrite),
                   reader = If(Filename.EndsWith(".csv", StringComparison.OrdinalIgnoreCase), ExcelReaderFactory.CreateCsvReader(fs), ExcelReaderFactory.CreateReader(fs))
@@ -62,26 +53,9 @@ Namespace Microsoft.Office.Interop.Excel
                     wb.Worksheets.Add(ws)
                 Loop While reader.NextResult()
             End Using
-            Items.Add(wb)
             Return wb
         End Function
 
-        Public Function Add(Optional Template As Object = Nothing) As Workbook
-            Dim wb As New Workbook
-            wb.Worksheets.Add(New Worksheet With {.Name = "Sheet1"})
-            Items.Add(wb)
-            Return wb
-        End Function
-
-        Public ReadOnly Property Count As Integer
-            Get
-                Return Items.Count
-            End Get
-        End Property
-
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return Items.ToArray().GetEnumerator()
-        End Function
     End Class
 
     Public Class Workbook
@@ -119,8 +93,7 @@ Namespace Microsoft.Office.Interop.Excel
             Return s
         End Function
 
-        Public Sub Close(Optional SaveChanges As Object = Nothing, Optional Filename As Object = Nothing, Optional RouteWorkbook As Object = Nothing)
-            If SaveChanges IsNot Nothing AndAlso CBool(SaveChanges) AndAlso Filename IsNot Nothing Then SaveAs(Filename)
+        Public Sub Close(Optional SaveChanges As Object = Nothing)
             Worksheets.Clear()
         End Sub
     End Class
@@ -186,27 +159,15 @@ Namespace Microsoft.Office.Interop.Excel
             End Get
         End Property
 
-        ''' <summary>The range from one cell to another (two Range objects), or an "A1" / "A1:B2" address.</summary>
+        ''' <summary>The range from one cell to another.</summary>
         Public ReadOnly Property Range(Cell1 As Object, Optional Cell2 As Object = Nothing) As Range
             Get
-                Dim a = If(TypeOf Cell1 Is Range, CType(Cell1, Range), Parse(CStr(Cell1)))
-                Dim b = If(Cell2 Is Nothing, a, If(TypeOf Cell2 Is Range, CType(Cell2, Range), Parse(CStr(Cell2))))
+                Dim a = CType(Cell1, Range), b = If(Cell2 Is Nothing, a, CType(Cell2, Range))
                 Return New Range(Me, Math.Min(a.Row, b.Row), Math.Min(a.Column, b.Column),
                                  Math.Max(a.Row + a.RowCount, b.Row + b.RowCount) - Math.Min(a.Row, b.Row),
                                  Math.Max(a.Column + a.ColumnCount, b.Column + b.ColumnCount) - Math.Min(a.Column, b.Column))
             End Get
         End Property
-
-        Private Function Parse(address As String) As Range
-            Dim parts = address.Replace("$", "").Split(":"c)
-            Dim cell = Function(s As String)
-                           Dim m = System.Text.RegularExpressions.Regex.Match(s.ToUpperInvariant(), "^([A-Z]+)(\d+)$")
-                           Dim col = m.Groups(1).Value.Aggregate(0, Function(acc, ch) acc * 26 + (AscW(ch) - 64))
-                           Return (CInt(m.Groups(2).Value), col)
-                       End Function
-            Dim p = cell(parts(0)), q = cell(parts(parts.Length - 1))
-            Return New Range(Me, p.Item1, p.Item2, q.Item1 - p.Item1 + 1, q.Item2 - p.Item2 + 1)
-        End Function
     End Class
 
     Public Class Range
@@ -271,12 +232,6 @@ Namespace Microsoft.Office.Interop.Excel
             Set(v As Object)
                 Value2 = v
             End Set
-        End Property
-
-        Public ReadOnly Property Text As Object
-            Get
-                Return _ws.Text(Row, Column)
-            End Get
         End Property
 
         ''' <summary>Like Ctrl+arrow: to the edge of the filled block, or to the next filled cell, or to the sheet's edge.</summary>

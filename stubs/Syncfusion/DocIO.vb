@@ -1,7 +1,6 @@
-' Stand-in for Syncfusion DocIO (Syncfusion.DocIO.DLS): reads a Word document's text and tables
-' (RTF, .docx, or plain text) into sections, paragraphs and tables. No layout or rendering.
+' Stand-in for Syncfusion DocIO (Syncfusion.DocIO.DLS): reads a Word document saved as RTF (as the
+' report stand-in writes it) or plain text into paragraphs and tables. No layout or rendering.
 Imports System.IO
-Imports System.IO.Compression
 Imports System.Text
 
 Namespace Syncfusion.DocIO.DLS
@@ -12,27 +11,18 @@ Namespace Syncfusion.DocIO.DLS
     End Enum
 
     Public Class WordDocument
-        Implements IDisposable
         Public ReadOnly Property Sections As New List(Of WSection)
-
-        Public Sub New()
-        End Sub
 
         Public Sub New(fileName As String)
             Dim sec As New WSection
             Sections.Add(sec)
-            Dim head = File.ReadAllBytes(fileName)
-            If head.Length > 1 AndAlso head(0) = AscW("P"c) AndAlso head(1) = AscW("K"c) Then
-                ReadDocx(fileName, sec)
+            Dim text = File.ReadAllText(fileName, Encoding.Default)
+            If text.StartsWith("{\rtf") Then
+                ReadRtf(text, sec)
             Else
-                Dim text = Encoding.Default.GetString(head)
-                If text.StartsWith("{\rtf") Then
-                    ReadRtf(text, sec)
-                Else
-                    For Each l In text.Replace(vbCrLf, vbLf).Split(ChrW(10))
-                        sec.Paragraphs.Add(New WParagraph With {.Text = l})
-                    Next
-                End If
+                For Each l In text.Replace(vbCrLf, vbLf).Split(ChrW(10))
+                    sec.Paragraphs.Add(New WParagraph With {.Text = l})
+                Next
             End If
         End Sub
 
@@ -52,35 +42,6 @@ Namespace Syncfusion.DocIO.DLS
             Next
             Return r
         End Function
-
-        Private Shared Sub ReadDocx(fileName As String, sec As WSection)
-            Dim w As XNamespace = "http://schemas.openxmlformats.org/wordprocessingml/2006/main"
-            Dim para = Function(p As XElement) New WParagraph With {
-                .Text = String.Concat(p.Descendants(w + "t").Select(Function(t) t.Value)),
-                .BreakCharacterFormat = New WCharacterFormat With {.Bold = p.Descendants(w + "b").Any(), .Italic = p.Descendants(w + "i").Any()}}
-            Using z = ZipFile.OpenRead(fileName), s = z.GetEntry("word/document.xml").Open()
-                Dim body = XDocument.Load(s).Root.Element(w + "body")
-                For Each el In body.Elements()
-                    If el.Name = w + "p" Then
-                        sec.Paragraphs.Add(para(el))
-                    ElseIf el.Name = w + "tbl" Then
-                        Dim t As New WTable
-                        For Each tr In el.Elements(w + "tr")
-                            Dim row As New WTableRow
-                            For Each tc In tr.Elements(w + "tc")
-                                Dim cell As New WTableCell
-                                cell.Paragraphs.AddRange(tc.Elements(w + "p").Select(para))
-                                Dim hm = tc.Descendants(w + "hMerge").FirstOrDefault()
-                                If hm IsNot Nothing Then cell.CellFormat.HorizontalMerge = If(CStr(hm.Attribute(w + "val")) = "restart", CellMerge.Start, CellMerge.Continue)
-                                row.Cells.Add(cell)
-                            Next
-                            t.Rows.Add(row)
-                        Next
-                        sec.Tables.Add(t)
-                    End If
-                Next
-            End Using
-        End Sub
 
         ''' <summary>Text, paragraphs (\par), table cells (\cell) and rows (\row), bold/italic/size of each paragraph's first run.</summary>
         Private Shared Sub ReadRtf(rtf As String, sec As WSection)
@@ -123,7 +84,6 @@ Namespace Syncfusion.DocIO.DLS
                             Case "b" : fmt.Bold = num <> "0"
                             Case "i" : fmt.Italic = num <> "0"
                             Case "fs" : fmt.FontSize = CSng(Val(num)) / 2
-                            Case "clmgf" : If row Is Nothing Then row = New WTableRow
                             Case "cell"
                                 If sb.Length > 0 OrElse cell Is Nothing Then endPara()
                                 If row Is Nothing Then row = New WTableRow
@@ -148,10 +108,6 @@ Namespace Syncfusion.DocIO.DLS
 
         Public Sub Close()
             Sections.Clear()
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Close()
         End Sub
     End Class
 

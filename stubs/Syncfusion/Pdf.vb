@@ -6,34 +6,24 @@ Imports iTextSharp.text.pdf
 
 Namespace Syncfusion.Pdf
     Public Class PdfDocument
-        Implements IDisposable
         Friend ReadOnly Lines As New List(Of String)
 
         Public Sub Save(fileName As String)
             Using fs As New FileStream(fileName, FileMode.Create)
-                Save(fs)
+                Dim doc As New Document(PageSize.A4, 36, 36, 36, 36)
+                PdfWriter.GetInstance(doc, fs)
+                doc.Open()
+                Dim font = FontFactory.GetFont(FontFactory.HELVETICA, 9)
+                For Each l In Lines
+                    doc.Add(New Paragraph(If(l = "", " ", l), font))
+                Next
+                doc.Add(New Paragraph(" ", font))
+                doc.Close()
             End Using
-        End Sub
-
-        Public Sub Save(stream As Stream)
-            Dim doc As New Document(PageSize.A4, 36, 36, 36, 36)
-            Dim w = PdfWriter.GetInstance(doc, stream)
-            w.CloseStream = False
-            doc.Open()
-            Dim font = FontFactory.GetFont(FontFactory.HELVETICA, 9)
-            For Each l In Lines
-                doc.Add(New Paragraph(If(l = "", " ", l), font))
-            Next
-            doc.Add(New Paragraph(" ", font))
-            doc.Close()
         End Sub
 
         Public Sub Close(Optional completely As Boolean = False)
             Lines.Clear()
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Close(True)
         End Sub
     End Class
 End Namespace
@@ -43,14 +33,10 @@ Namespace Syncfusion.DocToPDFConverter
         Implements IDisposable
 
         Public Function ConvertToPDF(fileName As String) As Syncfusion.Pdf.PdfDocument
-            Using doc As New Syncfusion.DocIO.DLS.WordDocument(fileName)
-                Return ConvertToPDF(doc)
-            End Using
-        End Function
-
-        Public Function ConvertToPDF(document As Syncfusion.DocIO.DLS.WordDocument) As Syncfusion.Pdf.PdfDocument
+            Dim doc As New Syncfusion.DocIO.DLS.WordDocument(fileName)
             Dim pdf As New Syncfusion.Pdf.PdfDocument
-            pdf.Lines.AddRange(document.Lines())
+            pdf.Lines.AddRange(doc.Lines())
+            doc.Close()
             Return pdf
         End Function
 

@@ -4,12 +4,7 @@ Imports System.Xml.Linq
 
 Namespace Syncfusion.XlsIO
     Public Enum ExcelVersion
-        Excel97to2003 = 0
-        Excel2007 = 1
-        Excel2010 = 2
-        Excel2013 = 3
         Excel2016 = 4
-        Xlsx = 5
     End Enum
 
     Public Class ExcelEngine
