@@ -48,7 +48,8 @@ Public Class frmMerge
             ' imported page's own size.
             pdfDocument = New Document(reader.GetPageSizeWithRotation(1))
 
-            writer = New PdfCopy(pdfDocument, New FileStream(outPdf, FileMode.Create))
+            Dim outStream As New FileStream(outPdf, FileMode.Create)
+            writer = New PdfCopy(pdfDocument, outStream)
 
             pdfDocument.Open()
 
@@ -105,9 +106,10 @@ Public Class frmMerge
                 reader.Close()
             End If
 
-            ' Closing the document also closes the PdfCopy and its FileStream, which completes
-            ' outPdf.
+            ' Closing the document also closes the PdfCopy; the served port leaves its FileStream
+            ' open, so closing that completes outPdf.
             pdfDocument.Close()
+            outStream.Close()
         Catch ex As System.Exception
             Throw ex
         Finally
