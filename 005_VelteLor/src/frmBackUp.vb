@@ -6,10 +6,11 @@ Public Class frmBackUp
     Dim dsApplicationSetting As New DataSet
     Dim _connect
     ''' <summary>
-    ''' Closing this form ends the whole application, not only this window.
+    ''' Closing this form ends the whole application, not only this window. Application.Exit raises
+    ''' FormClosing once more, with ApplicationExitCall, and that call does not exit again.
     ''' </summary>
     Private Sub frmBackUp_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Application.Exit()
+        If e.CloseReason <> CloseReason.ApplicationExitCall Then Application.Exit()
     End Sub
     Public Sub TextBackColor(ByRef Text As Control)
         Text.BackColor = Color.FromArgb(236, 229, 255)
@@ -461,28 +462,29 @@ E2:
             6, "", "", TaskScheduler._TASK_LOGON_TYPE.TASK_LOGON_NONE)
 
         ' ReleaseComObject returns the remaining reference count. Looping until it reaches zero
-        ' drops every wrapper reference to the scheduler objects.
-        While (System.Runtime.InteropServices.Marshal.ReleaseComObject(folder) >= 1)
+        ' drops every wrapper reference to the scheduler objects; objects that are no COM objects
+        ' (the scheduler's stand-in off Windows) hold no such reference.
+        While System.Runtime.InteropServices.Marshal.IsComObject(folder) AndAlso (System.Runtime.InteropServices.Marshal.ReleaseComObject(folder) >= 1)
             Application.DoEvents()
         End While
         folder = Nothing
 
-        While (System.Runtime.InteropServices.Marshal.ReleaseComObject(dailyTrigger) >= 1)
+        While System.Runtime.InteropServices.Marshal.IsComObject(dailyTrigger) AndAlso (System.Runtime.InteropServices.Marshal.ReleaseComObject(dailyTrigger) >= 1)
             Application.DoEvents()
         End While
         dailyTrigger = Nothing
 
-        While (System.Runtime.InteropServices.Marshal.ReleaseComObject(action) >= 1)
+        While System.Runtime.InteropServices.Marshal.IsComObject(action) AndAlso (System.Runtime.InteropServices.Marshal.ReleaseComObject(action) >= 1)
             Application.DoEvents()
         End While
         action = Nothing
 
-        While (System.Runtime.InteropServices.Marshal.ReleaseComObject(taskDefinition) >= 1)
+        While System.Runtime.InteropServices.Marshal.IsComObject(taskDefinition) AndAlso (System.Runtime.InteropServices.Marshal.ReleaseComObject(taskDefinition) >= 1)
             Application.DoEvents()
         End While
         taskDefinition = Nothing
 
-        While (System.Runtime.InteropServices.Marshal.ReleaseComObject(service) >= 1)
+        While System.Runtime.InteropServices.Marshal.IsComObject(service) AndAlso (System.Runtime.InteropServices.Marshal.ReleaseComObject(service) >= 1)
             Application.DoEvents()
         End While
         service = Nothing
