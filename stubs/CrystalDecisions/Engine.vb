@@ -171,8 +171,8 @@ Namespace CrystalDecisions.CrystalReports.Engine
     End Class
 
     Public Class ReportDefinition
-        Public ReadOnly Property Sections As New Sections
         Public ReadOnly Property ReportObjects As New ReportObjects
+        Public ReadOnly Property Sections As New Sections(ReportObjects)
 
         ''' <summary>False when the object or the section that holds it is suppressed.</summary>
         Friend Function Shows(o As ReportObject) As Boolean
@@ -184,13 +184,18 @@ Namespace CrystalDecisions.CrystalReports.Engine
     Public Class Sections
         Implements IEnumerable
         Friend ReadOnly All As New List(Of Section)
+        Private ReadOnly _reportObjects As ReportObjects
+
+        Friend Sub New(reportObjects As ReportObjects)
+            _reportObjects = reportObjects
+        End Sub
 
         ''' <summary>A section by name or index; a name not seen before is made, since no .rpt defines them.</summary>
         Default Public ReadOnly Property Item(index As Object) As Section
             Get
                 If TypeOf index Is String Then
                     Dim s = All.FirstOrDefault(Function(x) String.Equals(x.Name, CStr(index), StringComparison.OrdinalIgnoreCase))
-                    If s Is Nothing Then s = New Section(CStr(index)) : All.Add(s)
+                    If s Is Nothing Then s = New Section(CStr(index), _reportObjects) : All.Add(s)
                     Return s
                 End If
                 Return All(CInt(index))
@@ -205,10 +210,11 @@ Namespace CrystalDecisions.CrystalReports.Engine
     Public Class Section
         Public ReadOnly Property Name As String
         Public ReadOnly Property SectionFormat As New SectionFormat
-        Public ReadOnly Property ReportObjects As New ReportObjects
+        Public ReadOnly Property ReportObjects As ReportObjects
 
-        Friend Sub New(name As String)
+        Friend Sub New(name As String, reportObjects As ReportObjects)
             _Name = name
+            _ReportObjects = New ReportObjects(reportObjects)
         End Sub
     End Class
 
@@ -217,16 +223,22 @@ Namespace CrystalDecisions.CrystalReports.Engine
         Public Property EnableNewPageBefore As Boolean
     End Class
 
+    ''' <summary>The objects of the report, or of one section (which are the report's too).</summary>
     Public Class ReportObjects
         Implements IEnumerable
         Friend ReadOnly All As New List(Of ReportObject)
+        Private ReadOnly _report As ReportObjects
+
+        Friend Sub New(Optional report As ReportObjects = Nothing)
+            _report = report
+        End Sub
 
         ''' <summary>An object by name or index; a name not seen before is made as a text object.</summary>
         Default Public ReadOnly Property Item(index As Object) As ReportObject
             Get
                 If TypeOf index Is String Then
                     Dim o = All.FirstOrDefault(Function(x) String.Equals(x.Name, CStr(index), StringComparison.OrdinalIgnoreCase))
-                    If o Is Nothing Then o = New TextObject(CStr(index)) : All.Add(o)
+                    If o Is Nothing Then o = If(_report Is Nothing, New TextObject(CStr(index)), _report(index)) : All.Add(o)
                     Return o
                 End If
                 Return All(CInt(index))
