@@ -54,7 +54,8 @@ Public Class MailCheckTests
         body.Attachments.Add("ABCDXXXX5E_Q2_2024-25.pdf", pdf)
         mime.Body = body.ToMessageBody()
 
-        Using server As New FakeSqlServer("TDS_TDSMailRegister", "AssesseeNo", "ReceiptDate", "Assessee_Name", "TAN", "MailType", "MailSubject", "MailBody", "FY", "Quarter", "FormType", "Attachment", "FileName", "HashCode", "FileNo")
+        Using server As New FakeSqlServer
+            server.Table("TDS_TDSMailRegister", {"AssesseeNo", "ReceiptDate", "Assessee_Name", "TAN", "MailType", "MailSubject", "MailBody", "FY", "Quarter", "FormType", "Attachment", "FileName", "HashCode", "FileNo"})
             SetGlobal("cnTPTDS", New SqlClient.SqlConnection(server.ConnectionString))
             CallForm("CheckIntimationAndAcknowledgementPop3SSL", New OpenPop.Mime.Message(mime), "intimations@tdscpc.gov.in")
 
