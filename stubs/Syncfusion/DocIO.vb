@@ -43,28 +43,33 @@ Namespace Syncfusion.DocIO.DLS
             Return r
         End Function
 
-        ''' <summary>Text, paragraphs (\par), table cells (\cell) and rows (\row), bold/italic/size of each paragraph's first run.</summary>
+        ''' <summary>Text, paragraphs (\par), table cells (\cell) and rows (\row), and the bold/italic/size at each paragraph mark.</summary>
         Private Shared Sub ReadRtf(rtf As String, sec As WSection)
-            Dim skip As New Stack(Of Boolean), skipping = False, i = 0
-            Dim sb As New StringBuilder, fmt As New WCharacterFormat, inTable = False
+            Dim saved As New Stack(Of (Boolean, Boolean, Boolean, Single)), skipping = False, i = 0
+            Dim sb As New StringBuilder, bold = False, italic = False, size = 12.0F, inTable = False
             Dim table As WTable = Nothing, row As WTableRow = Nothing, cell As WTableCell = Nothing
             Dim endPara = Sub()
-                              Dim p As New WParagraph With {.Text = sb.ToString(), .BreakCharacterFormat = fmt}
-                              sb.Clear() : fmt = New WCharacterFormat With {.Bold = fmt.Bold, .Italic = fmt.Italic, .FontSize = fmt.FontSize}
+                              Dim p As New WParagraph With {.Text = sb.ToString(), .BreakCharacterFormat = New WCharacterFormat With {.Bold = bold, .Italic = italic, .FontSize = size}}
+                              sb.Clear()
                               If inTable Then
                                   If cell Is Nothing Then cell = New WTableCell
                                   cell.Paragraphs.Add(p)
                               Else
                                   sec.Paragraphs.Add(p)
+                                  table = Nothing
                               End If
                           End Sub
             While i < rtf.Length
                 Dim ch = rtf(i)
                 If ch = "{"c Then
-                    skip.Push(skipping) : i += 1
+                    saved.Push((skipping, bold, italic, size)) : i += 1
                     If rtf.Substring(i).StartsWith("\*") Then skipping = True
                 ElseIf ch = "}"c Then
-                    skipping = If(skip.Count > 0, skip.Pop(), False) : i += 1
+                    If saved.Count > 0 Then
+                        Dim st = saved.Pop()
+                        skipping = st.Item1 : bold = st.Item2 : italic = st.Item3 : size = st.Item4
+                    End If
+                    i += 1
                 ElseIf ch = "\"c Then
                     Dim m = System.Text.RegularExpressions.Regex.Match(rtf.Substring(i, Math.Min(40, rtf.Length - i)), "^\\([a-z]+)(-?\d+)? ?|^\\'([0-9a-fA-F]{2})|^\\(.)")
                     i += m.Length
@@ -81,9 +86,10 @@ Namespace Syncfusion.DocIO.DLS
                             Case "par", "line" : endPara()
                             Case "tab" : sb.Append(vbTab)
                             Case "intbl" : inTable = True
-                            Case "b" : fmt.Bold = num <> "0"
-                            Case "i" : fmt.Italic = num <> "0"
-                            Case "fs" : fmt.FontSize = CSng(Val(num)) / 2
+                            Case "b" : bold = num <> "0"
+                            Case "i" : italic = num <> "0"
+                            Case "fs" : size = CSng(Val(num)) / 2
+                            Case "plain" : bold = False : italic = False : size = 12
                             Case "cell"
                                 If sb.Length > 0 OrElse cell Is Nothing Then endPara()
                                 If row Is Nothing Then row = New WTableRow
@@ -92,8 +98,7 @@ Namespace Syncfusion.DocIO.DLS
                                 If table Is Nothing Then table = New WTable : sec.Tables.Add(table)
                                 If row IsNot Nothing Then table.Rows.Add(row)
                                 row = Nothing
-                            Case "pard" : If inTable AndAlso row Is Nothing AndAlso table IsNot Nothing Then table = Nothing
-                                inTable = False
+                            Case "pard" : inTable = False
                         End Select
                     End If
                 ElseIf ch = vbCr OrElse ch = vbLf Then
