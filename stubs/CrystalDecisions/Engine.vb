@@ -149,7 +149,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
                     If ch = "\"c OrElse ch = "{"c OrElse ch = "}"c Then
                         sb.Append("\"c).Append(ch)
                     ElseIf AscW(ch) > 127 Then
-                        sb.Append("\u").Append(CShort(AscW(ch))).Append("?")
+                        sb.Append("\u").Append(If(AscW(ch) > 32767, AscW(ch) - 65536, AscW(ch))).Append("?")
                     Else
                         sb.Append(ch)
                     End If
