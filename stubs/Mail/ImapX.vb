@@ -41,14 +41,18 @@ Namespace ImapX
             End Try
         End Function
 
-        ''' <summary>The top-level folders of the personal namespace.</summary>
+        Private topFolders As FolderCollection
+
+        ''' <summary>The top-level folders of the personal namespace, listed once.</summary>
         Public ReadOnly Property Folders As FolderCollection
             Get
-                Dim list As New FolderCollection
-                For Each f In Client.GetFolder(Client.PersonalNamespaces(0)).GetSubfolders(False)
-                    list.Add(New Folder(f))
-                Next
-                Return list
+                If topFolders Is Nothing Then
+                    topFolders = New FolderCollection
+                    For Each f In Client.GetFolder(Client.PersonalNamespaces(0)).GetSubfolders(False)
+                        topFolders.Add(New Folder(f))
+                    Next
+                End If
+                Return topFolders
             End Get
         End Property
 
