@@ -226,6 +226,7 @@ Namespace FarPoint.Win.Spread.CellType
             If s = "" Then Return False
             Dim formats = {Pattern, "dd/MM/yyyy", "d/M/yyyy", "dd-MM-yyyy", "d-M-yyyy", "dd/MM/yyyy HH:mm:ss", "dd/MM/yyyy hh:mm:ss tt", "yyyy-MM-dd", "yyyy-MM-dd HH:mm:ss", "ddMMyyyy"}
             If DateTime.TryParseExact(s, formats, CultureInfo.InvariantCulture, DateTimeStyles.AllowWhiteSpaces, d) Then Return True
+            If Not System.Text.RegularExpressions.Regex.IsMatch(s, "\d{4}|[A-Za-z]{3}") Then Return False
             Return DateTime.TryParse(s, CultureInfo.CurrentCulture, DateTimeStyles.AllowWhiteSpaces, d)
         End Function
         Friend Overrides Function Format(value As Object) As String

@@ -44,7 +44,7 @@ Namespace FarPoint.Win.Spread
         Public Sub New()
             _sheets = New SheetViewCollection(Me)
             SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.UserPaint Or
-                     ControlStyles.ResizeRedraw Or ControlStyles.Selectable, True)
+                     ControlStyles.ResizeRedraw Or ControlStyles.Selectable Or ControlStyles.SupportsTransparentBackColor, True)
             BackColor = SystemColors.Window
             vScroll.Dock = DockStyle.Right
             hScroll.Dock = DockStyle.Bottom
@@ -716,19 +716,19 @@ Namespace FarPoint.Win.Spread
                 Return
             End If
             If r < 0 OrElse c < 0 Then Return
-            Dim clickArgs As New CellClickEventArgs(view, r, c, e.X, e.Y, e.Button, False, False)
-            RaiseEvent CellClick(Me, clickArgs)
-            If clickArgs.Cancel Then Return
             Dim wasActive = (r = s.ActiveRowIndex AndAlso c = s.ActiveColumnIndex)
             If e.Button = MouseButtons.Left AndAlso (ModifierKeys And Keys.Shift) = Keys.Shift AndAlso AllowsBlocks(s) Then
                 StopEditing(True)
                 s.MoveActive(r, c)
                 Dim top = Math.Min(anchorRow, r), left = Math.Min(anchorCol, c)
                 s.ReplaceSelection(New Model.CellRange(top, left, Math.Abs(r - anchorRow) + 1, Math.Abs(c - anchorCol) + 1))
+                RaiseEvent CellClick(Me, New CellClickEventArgs(view, r, c, e.X, e.Y, e.Button, False, False))
                 Return
             End If
             If Not wasActive AndAlso Not MoveTo(r, c, (ModifierKeys And Keys.Control) = Keys.Control AndAlso AllowsBlocks(s)) Then Return
-            If e.Button <> MouseButtons.Left Then Return
+            Dim clickArgs As New CellClickEventArgs(view, r, c, e.X, e.Y, e.Button, False, False)
+            RaiseEvent CellClick(Me, clickArgs)
+            If clickArgs.Cancel OrElse e.Button <> MouseButtons.Left Then Return
             Dim ct = s.CellTypeAt(s.Data, r, c)
             If CanEdit(s, r, c) Then
                 If TypeOf ct Is CheckBoxCellType Then
@@ -810,7 +810,7 @@ Namespace FarPoint.Win.Spread
 
         Private Function CanEdit(s As SheetView, r As Integer, c As Integer) As Boolean
             If s.OperationMode <> OperationMode.Normal AndAlso s.OperationMode <> OperationMode.RowMode Then Return False
-            Return Not s.Data.EffLocked(r, c)
+            Return Not (s.Protect AndAlso s.Data.EffLocked(r, c))
         End Function
 
         ''' <summary>Moves the active cell, raising LeaveCell (which may cancel) and EnterCell.</summary>

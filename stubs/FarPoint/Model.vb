@@ -49,6 +49,7 @@ Namespace FarPoint.Win.Spread
         Public Border As FarPoint.Win.LineBorder
         Public VisualStyles As FarPoint.Win.VisualStyles = FarPoint.Win.VisualStyles.Auto
         Public FilteredOut As Boolean
+        Public BoundRow As DataRow
         Public Cells As Dictionary(Of Integer, CellData)
         Public Function CellAt(c As Integer, create As Boolean) As CellData
             If Cells Is Nothing Then

@@ -14,8 +14,6 @@ Namespace FarPoint.Win.Spread
         Private ReadOnly selections As New List(Of Model.CellRange)
         Private _activeRow, _activeColumn As Integer
         Private _dataSource As Object
-        Private boundTable As DataView
-        Private boundRowCount As Integer
         Private initializing As Boolean
 
         Public Event CellChanged As SheetViewEventHandler
@@ -268,7 +266,6 @@ Namespace FarPoint.Win.Spread
             Owner?.StopEditing(True)
             Data.InsertRows(row, count)
             _rowHeader.Store.InsertRows(row, count)
-            If boundTable IsNot Nothing AndAlso row < boundRowCount Then boundTable = Nothing
             Repaint()
         End Sub
         Public Sub AddUnboundRows(row As Integer, count As Integer)
@@ -279,7 +276,6 @@ Namespace FarPoint.Win.Spread
             Owner?.StopEditing(False)
             Data.RemoveRows(row, count)
             _rowHeader.Store.RemoveRows(row, count)
-            If boundTable IsNot Nothing AndAlso row < boundRowCount Then boundTable = Nothing
             ClampActive()
             Repaint()
         End Sub
@@ -460,7 +456,6 @@ Namespace FarPoint.Win.Spread
                         view = ds.Tables(0).DefaultView
                     End If
                 End If
-                boundTable = Nothing
                 If view Is Nothing Then
                     If v Is Nothing Then RowCount = 0
                     Return
@@ -484,14 +479,13 @@ Namespace FarPoint.Win.Spread
                 RowCount = view.Count
                 For r = 0 To view.Count - 1
                     Dim drv = view(r)
+                    Data.RowList(r).BoundRow = drv.Row
                     For c = 0 To fields.Length - 1
                         If fields(c) Is Nothing Then Continue For
                         Dim x = drv(fields(c))
                         If Not IsDBNull(x) Then Data.CellAt(r, c, True).Value = x
                     Next
                 Next
-                boundTable = view
-                boundRowCount = view.Count
                 If AutoGenerateColumns AndAlso DataAutoSizeColumns Then
                     For c = 0 To Data.ColumnCount - 1 : Data.ColList(c).Size = Math.Min(PreferredWidth(Data, c), 300) : Next
                 End If
@@ -513,11 +507,11 @@ Namespace FarPoint.Win.Spread
             If col IsNot Nothing Then col.DataField = field
         End Sub
         Private Sub WriteBack(r As Integer, c As Integer, v As Object)
-            If boundTable Is Nothing OrElse r >= boundRowCount OrElse r >= boundTable.Count Then Return
+            Dim row = Data.RowAt(r)?.BoundRow
+            If row Is Nothing Then Return
             Dim f = Data.ColAt(c)?.DataField
-            If String.IsNullOrEmpty(f) OrElse Not boundTable.Table.Columns.Contains(f) Then Return
+            If String.IsNullOrEmpty(f) OrElse Not row.Table.Columns.Contains(f) Then Return
             Try
-                Dim row = boundTable(r).Row
                 If row.RowState = DataRowState.Deleted OrElse row.RowState = DataRowState.Detached Then Return
                 row(f) = If(v, DBNull.Value)
             Catch
