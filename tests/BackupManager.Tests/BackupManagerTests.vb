@@ -1,21 +1,26 @@
-' The backup manager's jobs, run through frmBackUp as VelteLor.exe runs it.
+' The backup manager's jobs, run through frmBackUp as VelteLor.exe runs it. Its files stand beside
+' the running exe (here the test host's folder, whose own files are put back afterwards).
 Public Class BackupManagerTests
     Implements IDisposable
 
-    Private ReadOnly exeDir As String = Application.StartupPath
     Private ReadOnly backupXml As String = Path.Combine(Application.StartupPath, "GalreRen e-TDS 2015 Auto Backup.xml")
     Private ReadOnly settingXml As String = Path.Combine(Application.StartupPath, "ApplicationSetting.xml")
     Private ReadOnly folder As String = Path.Combine(Path.GetTempPath(), "backup005-" & Guid.NewGuid().ToString("N"))
+    Private ReadOnly kept As New Dictionary(Of String, String)
 
     Public Sub New()
+        For Each f In {backupXml, settingXml}
+            If File.Exists(f) Then kept(f) = File.ReadAllText(f)
+        Next
         File.WriteAllText(backupXml, "<NewDataSet><BackUpPath><Path>" & folder & "</Path></BackUpPath></NewDataSet>")
         File.WriteAllText(settingXml, "<NewDataSet><ApplicationSetting><KeyName>SQLConnectionString</KeyName><KeyValue>Data Source=127.0.0.1,1;Initial Catalog=GalreRenTDS</KeyValue></ApplicationSetting></NewDataSet>")
         Ui.Messages.Clear()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        File.Delete(backupXml)
-        File.Delete(settingXml)
+        For Each f In {backupXml, settingXml}
+            If kept.ContainsKey(f) Then File.WriteAllText(f, kept(f)) Else File.Delete(f)
+        Next
         If Directory.Exists(folder) Then Directory.Delete(folder, True)
     End Sub
 
