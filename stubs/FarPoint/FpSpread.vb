@@ -903,9 +903,17 @@ Namespace FarPoint.Win.Spread
             Return MyBase.IsInputKey(keyData)
         End Function
 
-        Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
+        ''' <summary>Raises KeyDown; a handler that handles the key or moves the active cell itself takes the key over.</summary>
+        Private Function RaiseKeyDown(e As KeyEventArgs) As Boolean
+            Dim s = Sheet
+            Dim before = If(s Is Nothing, Nothing, Tuple.Create(s, s.ActiveRowIndex, s.ActiveColumnIndex))
             MyBase.OnKeyDown(e)
-            If e.Handled OrElse Sheet Is Nothing Then Return
+            Dim after = If(Sheet Is Nothing, Nothing, Tuple.Create(Sheet, Sheet.ActiveRowIndex, Sheet.ActiveColumnIndex))
+            Return e.Handled OrElse Not Object.Equals(before, after)
+        End Function
+
+        Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
+            If RaiseKeyDown(e) OrElse Sheet Is Nothing Then Return
             HandleKey(e.KeyData, e)
         End Sub
 
@@ -1196,6 +1204,8 @@ Namespace FarPoint.Win.Spread
             If editor Is Nothing OrElse loadingEditor Then Return
             loadingEditor = True
             editType.LoadEditor(editor, editSheet.Data.CellAt(editRow, editCol, False)?.Value)
+            Dim tb = TryCast(editor, TextBoxBase)
+            If tb IsNot Nothing Then tb.SelectionStart = tb.TextLength
             loadingEditor = False
         End Sub
 
@@ -1215,9 +1225,10 @@ Namespace FarPoint.Win.Spread
                     RaiseEvent Change(Me, New ChangeEventArgs(New SpreadView(Me, s), r, c))
                 End If
             End If
-            Controls.Remove(ed)
-            ed.Dispose()
+            ed.Visible = False
             If hadFocus AndAlso Not IsDisposed Then Focus()
+            Controls.Remove(ed)
+            If IsHandleCreated Then BeginInvoke(New Action(AddressOf ed.Dispose)) Else ed.Dispose()
             Invalidate()
         End Sub
         Public Sub StopCellEditing()
@@ -1226,8 +1237,11 @@ Namespace FarPoint.Win.Spread
 
         Private Sub Editor_KeyDown(sender As Object, e As KeyEventArgs)
             If sender IsNot editor Then Return
-            MyBase.OnKeyDown(e)
-            If e.Handled OrElse editor Is Nothing Then Return
+            If RaiseKeyDown(e) Then
+                If e.KeyCode = Keys.Enter OrElse e.KeyCode = Keys.Tab Then e.SuppressKeyPress = True
+                Return
+            End If
+            If editor Is Nothing Then Return
             Dim key = e.KeyCode
             Dim combo = TryCast(editor, ComboBox)
             Dim multi = TypeOf editor Is TextBox AndAlso DirectCast(editor, TextBox).Multiline
