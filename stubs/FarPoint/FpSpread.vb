@@ -945,7 +945,8 @@ Namespace FarPoint.Win.Spread
             Dim r = s.ActiveRowIndex, c = s.ActiveColumnIndex
             Dim key = keyData And Keys.KeyCode
             Dim shift = (keyData And Keys.Shift) = Keys.Shift
-            Dim action = GetInputMap(InputMapMode.WhenFocused).Get(New Keystroke(key, keyData And Keys.Modifiers))
+            Dim stroke As New Keystroke(key, keyData And Keys.Modifiers)
+            Dim action = If(GetInputMap(InputMapMode.WhenFocused).Get(stroke), GetInputMap(InputMapMode.WhenAncestorOfFocused).Get(stroke))
             If action Is SpreadActions.StartEditing AndAlso editor Is Nothing Then
                 If CanEdit(s, r, c) AndAlso s.CellTypeAt(s.Data, r, c).EditsInPlace Then StartEditing(Nothing)
                 If e IsNot Nothing Then e.Handled = True

@@ -467,7 +467,7 @@ Namespace FarPoint.Win.Spread
                         Dim col = Data.ColList(c)
                         col.DataField = table.Columns(c).ColumnName
                         If DataAutoHeadings Then SetColumnLabel(c, table.Columns(c).ColumnName)
-                        If DataAutoCellTypes Then col.CellType = AutoCellType(table.Columns(c).DataType)
+                        If DataAutoCellTypes AndAlso col.CellType Is Nothing Then col.CellType = AutoCellType(table.Columns(c).DataType)
                     Next
                 End If
                 Dim fields = New String(Data.ColumnCount - 1) {}
@@ -502,9 +502,18 @@ Namespace FarPoint.Win.Spread
             If t Is GetType(Decimal) OrElse t Is GetType(Double) OrElse t Is GetType(Single) Then Return New NumberCellType
             Return Nothing
         End Function
+        ''' <summary>Binds a column to a field; on a bound sheet the column is filled from the bound rows at once.</summary>
         Public Sub BindDataColumn(column As Integer, field As String)
             Dim col = Data.ColAt(column)
-            If col IsNot Nothing Then col.DataField = field
+            If col Is Nothing Then Return
+            col.DataField = field
+            For r = 0 To Data.RowCount - 1
+                Dim row = Data.RowList(r).BoundRow
+                If row Is Nothing OrElse row.RowState = DataRowState.Deleted OrElse Not row.Table.Columns.Contains(field) Then Continue For
+                Dim x = row(field)
+                Data.CellAt(r, column, True).Value = If(IsDBNull(x), Nothing, x)
+            Next
+            Repaint()
         End Sub
         Private Sub WriteBack(r As Integer, c As Integer, v As Object)
             Dim row = Data.RowAt(r)?.BoundRow
