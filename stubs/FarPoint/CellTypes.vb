@@ -167,7 +167,9 @@ Namespace FarPoint.Win.Spread.CellType
             Return d
         End Function
         Friend Overrides Function AllowChar(c As Char) As Boolean
-            Return Char.IsControl(c) OrElse Char.IsDigit(c) OrElse c = "."c OrElse c = "-"c OrElse c = ","c OrElse CStr(c) = DecimalSeparator
+            If c = "-"c Then Return MinimumValue < 0
+            If CStr(c) = DecimalSeparator OrElse c = "."c Then Return DecimalPlaces > 0
+            Return Char.IsControl(c) OrElse Char.IsDigit(c) OrElse c = ","c
         End Function
         Friend Overrides Sub LoadEditor(editor As Control, value As Object)
             Dim d As Double

@@ -167,8 +167,20 @@ Namespace FarPoint.Win.Spread
                 Dim info = sheet.PrintInfo
                 doc.DocumentName = If(info.JobName, sheet.SheetName)
                 If info.Orientation = PrintOrientation.Landscape Then doc.DefaultPageSettings.Landscape = True
-                Dim nextRow = 0
-                AddHandler doc.PrintPage, Sub(s, e) nextRow = PrintPage(sheet, e, nextRow)
+                If info.PaperSize IsNot Nothing AndAlso info.PaperSize.Width > 0 AndAlso info.PaperSize.Height > 0 Then doc.DefaultPageSettings.PaperSize = info.PaperSize
+                doc.DefaultPageSettings.Margins = New System.Drawing.Printing.Margins(info.Margin.Left, info.Margin.Right, info.Margin.Top, info.Margin.Bottom)
+                Dim nextRow = 0, page = 0
+                AddHandler doc.BeginPrint, Sub(s, e)
+                                               nextRow = 0 : page = 0
+                                           End Sub
+                AddHandler doc.PrintPage, Sub(s, e)
+                                              ' pages before the first one asked for are laid out but not kept
+                                              Do
+                                                  page += 1
+                                                  nextRow = PrintPage(sheet, e, nextRow, page)
+                                              Loop While info.PrintType = PrintType.PageRange AndAlso page < info.PageStart AndAlso e.HasMorePages
+                                              If info.PrintType = PrintType.PageRange AndAlso page >= info.PageEnd Then e.HasMorePages = False
+                                          End Sub
                 Try
                     If info.Preview Then
                         Using dlg As New PrintPreviewDialog With {.Document = doc}
@@ -186,7 +198,10 @@ Namespace FarPoint.Win.Spread
                 End Try
             End Using
         End Sub
-        Private Function PrintPage(sheet As SheetView, e As System.Drawing.Printing.PrintPageEventArgs, firstRow As Integer) As Integer
+        Private Shared Function HeaderText(s As String, page As Integer) As String
+            Return s.Replace("/c", "").Replace("/l", "").Replace("/r", "").Replace("/n", vbCrLf).Replace("/p", page.ToString())
+        End Function
+        Private Function PrintPage(sheet As SheetView, e As System.Drawing.Printing.PrintPageEventArgs, firstRow As Integer, page As Integer) As Integer
             Dim g = e.Graphics
             Dim x0 = e.MarginBounds.Left, y = e.MarginBounds.Top
             Dim cols = Enumerable.Range(0, sheet.ColumnCount).Where(Function(c) sheet.Data.ColList(c).Visible).ToList()
@@ -194,7 +209,12 @@ Namespace FarPoint.Win.Spread
             Dim scale = If(total > e.MarginBounds.Width, e.MarginBounds.Width / total, 1.0F)
             Dim f = Font
             Dim rh = CInt(f.GetHeight(g) + 6)
-            If Not String.IsNullOrEmpty(sheet.PrintInfo.Header) Then g.DrawString(sheet.PrintInfo.Header.Replace("/c", "").Replace("/l", "").Replace("/r", ""), f, Brushes.Black, x0, y) : y += rh
+            If Not String.IsNullOrEmpty(sheet.PrintInfo.Header) Then
+                Dim h = HeaderText(sheet.PrintInfo.Header, page)
+                g.DrawString(h, f, Brushes.Black, x0, y)
+                y += CInt(g.MeasureString(h, f).Height) + 4
+            End If
+            If Not String.IsNullOrEmpty(sheet.PrintInfo.Footer) Then g.DrawString(HeaderText(sheet.PrintInfo.Footer, page), f, Brushes.Black, x0, e.MarginBounds.Bottom + 2)
             Dim x = x0
             For Each c In cols
                 Dim w = CInt(sheet.Data.ColumnWidth(c) * scale)
