@@ -779,6 +779,7 @@ Namespace FarPoint.Win.Spread
                 Return
             End If
             Cursor = If(ColumnEdgeAt(e.X, e.Y) >= 0, Cursors.VSplit, Cursors.Default)
+            ShowNoteAt(e.Location)
             If e.Button = MouseButtons.Left AndAlso editor Is Nothing AndAlso Sheet IsNot Nothing AndAlso AllowsBlocks(Sheet) Then
                 Dim r, c As Integer, ch, rh As Boolean
                 If HitTest(e.Location, r, c, ch, rh) AndAlso r >= 0 AndAlso c >= 0 AndAlso Not ch AndAlso Not rh AndAlso (r <> anchorRow OrElse c <> anchorCol) Then
@@ -790,6 +791,38 @@ Namespace FarPoint.Win.Spread
                     End If
                 End If
             End If
+        End Sub
+
+        Private noteTip As ToolTip
+        Private noteCell As Point = New Point(-1, -1)
+        ''' <summary>Pops up the note of the cell under the mouse.</summary>
+        Private Sub ShowNoteAt(p As Point)
+            Dim r, c As Integer, ch, rh As Boolean
+            Dim note As String = Nothing
+            If Sheet IsNot Nothing AndAlso HitTest(p, r, c, ch, rh) AndAlso Not ch AndAlso Not rh AndAlso r >= 0 AndAlso c >= 0 Then
+                Dim d = Sheet.Data.CellAt(r, c, False)
+                If d IsNot Nothing AndAlso d.NoteStyle <> NoteStyle.Hidden Then note = d.Note
+            End If
+            If String.IsNullOrEmpty(note) Then
+                If noteCell.X >= 0 AndAlso noteTip IsNot Nothing Then noteTip.Hide(Me)
+                noteCell = New Point(-1, -1)
+                Return
+            End If
+            If noteCell = New Point(c, r) Then Return
+            noteCell = New Point(c, r)
+            If noteTip Is Nothing Then noteTip = New ToolTip
+            Dim rect = CellRect(r, c)
+            noteTip.Show(note, Me, rect.Right + 2, rect.Top)
+        End Sub
+
+        Protected Overrides Sub Dispose(disposing As Boolean)
+            If disposing Then noteTip?.Dispose()
+            MyBase.Dispose(disposing)
+        End Sub
+
+        Protected Overrides Sub OnMouseLeave(e As EventArgs)
+            MyBase.OnMouseLeave(e)
+            ShowNoteAt(New Point(-1, -1))
         End Sub
 
         Protected Overrides Sub OnMouseUp(e As MouseEventArgs)
