@@ -11,3 +11,11 @@ Namespace TaxProUpdate
     End Class
 
 End Namespace
+
+Namespace GalreRenUpdate
+
+    ' Only declared by the callers (frmApplicationSetting); holds nothing.
+    Public Class UpdateConstants
+    End Class
+
+End Namespace
