@@ -497,11 +497,13 @@ Namespace FarPoint.Win.Spread
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
             Dim g = e.Graphics
             Dim s = Sheet
-            g.Clear(BackColor)
+            g.Clear(If(BackColor.A = 0, SystemColors.Control, BackColor))
             If s Is Nothing Then Return
             Dim area = DataArea
             Dim rows = VisibleRows(), cols = VisibleCols()
-            Dim gray = If(s.GrayAreaBackColor.A = 0, SystemColors.ControlDark, s.GrayAreaBackColor)
+            Dim gray = s.GrayAreaBackColor
+            If gray.A = 0 Then gray = BackColor
+            If gray.A = 0 Then gray = If(Parent Is Nothing OrElse Parent.BackColor.A = 0, SystemColors.Control, Parent.BackColor)
             Using b As New SolidBrush(gray) : g.FillRectangle(b, New Rectangle(0, 0, ClientSize.Width, ClientSize.Height)) : End Using
             Dim hdrBack = If(s.ColumnHeader.DefaultStyle.BackColor.A = 0, SystemColors.Control, s.ColumnHeader.DefaultStyle.BackColor)
             Dim covered As New HashSet(Of Long)
