@@ -291,7 +291,7 @@ Namespace FarPoint.Win.Spread.CellType
             Dim bare = m.Text
             m.TextMaskFormat = MaskFormat.IncludeLiterals
             If bare.Trim() = "" Then Return Nothing
-            Return m.Text
+            Return m.Text.Replace(m.PromptChar, " "c).TrimEnd()
         End Function
     End Class
 

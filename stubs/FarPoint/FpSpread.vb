@@ -1217,11 +1217,10 @@ Namespace FarPoint.Win.Spread
                     Dim allowed = True
                     Dim eb = TryCast(ct, EditBaseCellType)
                     If eb IsNot Nothing Then allowed = eb.AllowChar(initialText(0))
+                    If eb IsNot Nothing AndAlso eb.CharacterCasing = CharacterCasing.Upper Then initialText = initialText.ToUpper()
+                    If eb IsNot Nothing AndAlso eb.CharacterCasing = CharacterCasing.Lower Then initialText = initialText.ToLower()
                     tb.Text = If(allowed, initialText, "")
-                    tb.SelectionStart = tb.TextLength
                 End If
-            ElseIf tb IsNot Nothing Then
-                If EditModeReplace Then tb.SelectAll() Else tb.SelectionStart = tb.TextLength
             End If
             loadingEditor = False
             AddHandler editor.KeyDown, AddressOf Editor_KeyDown
@@ -1237,7 +1236,20 @@ Namespace FarPoint.Win.Spread
             Controls.Add(editor)
             PlaceEditor()
             editor.Focus()
+            ' the caret goes after typed text; F2 or a click keeps the text, selected when EditModeReplace
+            If tb IsNot Nothing Then
+                If initialText IsNot Nothing Then
+                    tb.SelectionLength = 0
+                    tb.SelectionStart = If(TypeOf tb Is MaskedTextBox, If(tb.Text.Trim(" "c, "/"c, "_"c, "-"c) = "", 0, 1), tb.TextLength)
+                ElseIf EditModeReplace Then
+                    tb.SelectAll()
+                Else
+                    tb.SelectionLength = 0
+                    tb.SelectionStart = tb.TextLength
+                End If
+            End If
             Invalidate()
+            If initialText IsNot Nothing Then RaiseEvent EditChange(Me, New EditorNotifyEventArgs(New SpreadView(Me, s), editor, r, c))
         End Sub
 
         Friend Sub PlaceEditor()
