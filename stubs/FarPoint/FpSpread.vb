@@ -467,6 +467,12 @@ Namespace FarPoint.Win.Spread
             MyBase.OnMouseWheel(e)
             Dim s = Sheet
             If s Is Nothing Then Return
+            If e.Delta < 0 Then
+                ' no further down once the last shown row is on screen
+                Dim last = NextVisibleRow(s, s.RowCount, -1)
+                Dim vr = VisibleRows().FirstOrDefault(Function(x) x.Item1 = last)
+                If last < 0 OrElse (vr IsNot Nothing AndAlso vr.Item2 + vr.Item3 <= DataArea.Bottom) Then Return
+            End If
             topRow = Math.Max(FrozenRows, Math.Min(s.RowCount - 1, topRow - Math.Sign(e.Delta) * 3))
             UpdateScrollBars() : PlaceEditor() : Invalidate()
         End Sub
