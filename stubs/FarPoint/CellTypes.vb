@@ -360,6 +360,7 @@ Namespace FarPoint.Win.Spread.CellType
             If Items IsNot Nothing Then c.Items.AddRange(Items)
             If ListWidth > 0 Then c.DropDownWidth = ListWidth
             If Editable AndAlso MaxLength > 0 Then c.MaxLength = MaxLength
+            If Editable Then c.AutoCompleteSource = AutoCompleteSource : c.AutoCompleteMode = AutoCompleteMode
             Return c
         End Function
         Friend Overrides Sub LoadEditor(editor As Control, value As Object)
