@@ -104,10 +104,6 @@ Namespace FarPoint.Win.Spread.CellType
         Public Property MinimumValue As Double = -99999999999999.0R
         Public Property NegativeFormat As NegativeFormat = NegativeFormat.Sign
         Public Property FixedPoint As Boolean = True
-        Public Property ShowSeparator As Boolean
-        Public Property Separator As String = ","
-        Public Property DecimalSeparator As String = "."
-        Public Property NegativeRed As Boolean
 
         Friend Overridable ReadOnly Property Scale As Double
             Get
@@ -144,18 +140,14 @@ Namespace FarPoint.Win.Spread.CellType
             If Not ToDouble(value, d) Then Return MyBase.Format(value)
             d *= Scale
             Dim dp = Math.Max(0, Math.Min(DecimalPlaces, 15))
-            Dim f = If(ShowSeparator, "#,##0", "0") & If(dp > 0, "." & New String(If(FixedPoint, "0"c, "#"c), dp), "")
+            Dim f = "0" & If(dp > 0, "." & New String(If(FixedPoint, "0"c, "#"c), dp), "")
             Dim s = Math.Abs(d).ToString(f, CultureInfo.InvariantCulture)
-            If ShowSeparator AndAlso Separator <> "," Then s = s.Replace(",", Separator)
-            If DecimalSeparator <> "." Then s = s.Replace(".", DecimalSeparator)
             If d < 0 AndAlso Math.Round(d, dp) <> 0 Then s = If(NegativeFormat = NegativeFormat.Parentheses, "(" & s & ")", "-" & s)
             Return s & Suffix
         End Function
         Friend Overrides Function Parse(text As String) As Object
             If String.IsNullOrEmpty(text) OrElse text.Trim() = "" Then Return Nothing
-            Dim s = text.Trim()
-            If Separator <> "" Then s = s.Replace(Separator, "")
-            If DecimalSeparator <> "." Then s = s.Replace(DecimalSeparator, ".")
+            Dim s = text.Trim().Replace(",", "")
             Dim neg = s.StartsWith("(") AndAlso s.EndsWith(")")
             s = s.Trim("("c, ")"c).TrimEnd("%"c).Trim()
             Dim d As Double
@@ -168,12 +160,12 @@ Namespace FarPoint.Win.Spread.CellType
         End Function
         Friend Overrides Function AllowChar(c As Char) As Boolean
             If c = "-"c Then Return MinimumValue < 0
-            If CStr(c) = DecimalSeparator OrElse c = "."c Then Return DecimalPlaces > 0
+            If c = "."c Then Return DecimalPlaces > 0
             Return Char.IsControl(c) OrElse Char.IsDigit(c) OrElse c = ","c
         End Function
         Friend Overrides Sub LoadEditor(editor As Control, value As Object)
             Dim d As Double
-            If ToDouble(value, d) Then editor.Text = Format(value).Replace(Separator, If(ShowSeparator, "", Separator)).TrimEnd("%"c) Else editor.Text = MyBase.Format(value)
+            If ToDouble(value, d) Then editor.Text = Format(value).TrimEnd("%"c) Else editor.Text = MyBase.Format(value)
         End Sub
     End Class
 
@@ -204,9 +196,6 @@ Namespace FarPoint.Win.Spread.CellType
         Public Property CalendarSurroundingDaysColor As Color
         Public Property DateDefault As DateTime = DateTime.Today
         Public Property TimeDefault As DateTime = DateTime.Today
-        Public Property DropDownButton As Boolean
-        Public Property MaximumDate As DateTime = DateTime.MaxValue
-        Public Property MinimumDate As DateTime = DateTime.MinValue
 
         Friend ReadOnly Property Pattern As String
             Get
@@ -259,7 +248,6 @@ Namespace FarPoint.Win.Spread.CellType
         Inherits BaseCellType
         Public Property Mask As String = ""
         Public Property CustomMaskCharacters As String()
-        Public Property MaskChar As Char = "_"c
 
         ''' <summary>The mask in the editor's own notation: # digit, ? letter, A letter or digit, U upper case, L lower case.</summary>
         Private Function EditorMask() As String
@@ -279,7 +267,7 @@ Namespace FarPoint.Win.Spread.CellType
             Return sb.ToString()
         End Function
         Friend Overrides Function CreateEditor() As Control
-            Return New MaskedTextBox With {.BorderStyle = BorderStyle.None, .Mask = EditorMask(), .PromptChar = MaskChar,
+            Return New MaskedTextBox With {.BorderStyle = BorderStyle.None, .Mask = EditorMask(), .PromptChar = "_"c,
                 .TextMaskFormat = MaskFormat.IncludeLiterals, .HidePromptOnLeave = True}
         End Function
         Friend Overrides Sub LoadEditor(editor As Control, value As Object)
@@ -379,13 +367,10 @@ Namespace FarPoint.Win.Spread.CellType
     Public Class CheckBoxPicture
         Public Property [True] As Image
         Public Property [False] As Image
-        Public Property Indeterminate As Image
     End Class
 
     Public Class CheckBoxCellType
         Inherits BaseCellType
-        Public Property Caption As String
-        Public Property ThreeState As Boolean
         Public ReadOnly Property Picture As New CheckBoxPicture
         Friend Shared Function IsChecked(value As Object) As Boolean
             If value Is Nothing OrElse IsDBNull(value) Then Return False
@@ -413,10 +398,8 @@ Namespace FarPoint.Win.Spread.CellType
     Public Class ButtonCellType
         Inherits BaseCellType
         Public Property Text As String = ""
-        Public Property TextDown As String
         Public Property ButtonColor As Color = SystemColors.ButtonFace
         Public Property ButtonColor2 As Color = SystemColors.ButtonFace
-        Public Property TwoState As Boolean
         Friend Overrides ReadOnly Property EditsInPlace As Boolean
             Get
                 Return False

@@ -34,26 +34,17 @@ Namespace FarPoint.Win.Spread
             Next
             Return True
         End Function
-        Public ReadOnly Property IsFiltered As Boolean
-            Get
-                Return criteria.Count > 0
-            End Get
-        End Property
-        Public Function GetFilterText(column As Integer) As String
+        Friend Function GetFilterText(column As Integer) As String
             Dim s As String = Nothing
             criteria.TryGetValue(column, s)
             Return s
         End Function
-        Public Sub Filter(column As Integer, text As String)
+        Friend Sub Filter(column As Integer, text As String)
             If text Is Nothing Then criteria.Remove(column) Else criteria(column) = text
             Apply()
         End Sub
-        Public Sub Unfilter(column As Integer)
+        Friend Sub Unfilter(column As Integer)
             criteria.Remove(column)
-            Apply()
-        End Sub
-        Public Sub UnfilterAll()
-            criteria.Clear()
             Apply()
         End Sub
         Protected Overridable Sub Apply()

@@ -86,12 +86,9 @@ Namespace FarPoint.Win.Spread
         Public Property RetainSelectionBlock As Boolean = True
         Public ReadOnly Property NamedStyles As New NamedStyleCollection
         Public Property ClipboardOptions As ClipboardOptions = ClipboardOptions.AllHeaders
-        Public Property ColumnSplitBoxAlignment As SplitBoxAlignment = SplitBoxAlignment.Leading
         Public Property RowSplitBoxAlignment As SplitBoxAlignment = SplitBoxAlignment.Leading
         Public Property SelectionBlockOptions As SelectionBlockOptions = SelectionBlockOptions.Cells Or SelectionBlockOptions.Rows Or SelectionBlockOptions.Columns Or SelectionBlockOptions.Sheet
         Public Property BorderStyle As BorderStyle = BorderStyle.Fixed3D
-        Public Property AllowDragDrop As Boolean
-        Public Property ProcessTabKey As Boolean = True
         Public Property MoveActiveOnFocus As Boolean = True
         Public Property AllowUserFormulas As Boolean
         Public Property AllowDragFill As Boolean
@@ -151,12 +148,6 @@ Namespace FarPoint.Win.Spread
         Public Sub SetViewportTopRow(sheetIndex As Integer, rowViewport As Integer, row As Integer)
             If sheetIndex = _activeSheetIndex Then topRow = Math.Max(FrozenRows, row) : UpdateScrollBars() : PlaceEditor() : Invalidate()
         End Sub
-        Public Function GetViewportTopRow(sheetIndex As Integer, rowViewport As Integer) As Integer
-            Return topRow
-        End Function
-        Public Function GetViewportLeftColumn(sheetIndex As Integer, columnViewport As Integer) As Integer
-            Return leftCol
-        End Function
 
         ''' <summary>Prints a sheet's non-empty rows as a plain table, as its PrintInfo asks.</summary>
         Public Sub PrintSheet(sheetIndex As Integer)
@@ -643,7 +634,6 @@ Namespace FarPoint.Win.Spread
             Dim ct = s.CellTypeAt(s.Data, r, c)
             Dim fore = s.Data.EffForeColor(r, c)
             If fore.IsEmpty OrElse fore.A = 0 Then fore = If(s.DefaultStyle.ForeColor.IsEmpty, ForeColor, s.DefaultStyle.ForeColor)
-            If locked AndAlso Not s.LockForeColor.IsEmpty Then fore = s.LockForeColor
             Dim fnt = If(s.Data.EffFont(r, c), If(s.DefaultStyle.Font, Font))
             Dim inner = Rectangle.Inflate(rect, -2, -1)
             If TypeOf ct Is CheckBoxCellType Then
@@ -719,9 +709,8 @@ Namespace FarPoint.Win.Spread
             End If
             Dim r, c As Integer, ch, rh As Boolean
             If Not HitTest(e.Location, r, c, ch, rh) Then Return
-            Dim view As New SpreadView(Me, s)
             If ch AndAlso c >= 0 Then
-                Dim args As New CellClickEventArgs(view, -1, c, e.X, e.Y, e.Button, True, False)
+                Dim args As New CellClickEventArgs(-1, c)
                 RaiseEvent CellClick(Me, args)
                 If args.Cancel OrElse e.Button <> MouseButtons.Left Then Return
                 Dim rect = VisibleCols().First(Function(t) t.Item1 = c)
@@ -736,7 +725,7 @@ Namespace FarPoint.Win.Spread
                 Return
             End If
             If rh AndAlso r >= 0 Then
-                Dim args As New CellClickEventArgs(view, r, -1, e.X, e.Y, e.Button, False, True)
+                Dim args As New CellClickEventArgs(r, -1)
                 RaiseEvent CellClick(Me, args)
                 If args.Cancel Then Return
                 If Not MoveTo(r, Math.Max(0, s.ActiveColumnIndex), False) Then Return
@@ -750,11 +739,11 @@ Namespace FarPoint.Win.Spread
                 s.MoveActive(r, c)
                 Dim top = Math.Min(anchorRow, r), left = Math.Min(anchorCol, c)
                 s.ReplaceSelection(New Model.CellRange(top, left, Math.Abs(r - anchorRow) + 1, Math.Abs(c - anchorCol) + 1))
-                RaiseEvent CellClick(Me, New CellClickEventArgs(view, r, c, e.X, e.Y, e.Button, False, False))
+                RaiseEvent CellClick(Me, New CellClickEventArgs(r, c))
                 Return
             End If
             If Not wasActive AndAlso Not MoveTo(r, c, (ModifierKeys And Keys.Control) = Keys.Control AndAlso AllowsBlocks(s)) Then Return
-            Dim clickArgs As New CellClickEventArgs(view, r, c, e.X, e.Y, e.Button, False, False)
+            Dim clickArgs As New CellClickEventArgs(r, c)
             RaiseEvent CellClick(Me, clickArgs)
             If clickArgs.Cancel OrElse e.Button <> MouseButtons.Left Then Return
             Dim ct = s.CellTypeAt(s.Data, r, c)
@@ -763,8 +752,8 @@ Namespace FarPoint.Win.Spread
                     Dim old = s.GetValue(s.Data, r, c)
                     s.SetValue(s.Data, r, c, Not CheckBoxCellType.IsChecked(old))
                     ct.LastEditorValue = s.GetValue(s.Data, r, c)
-                    RaiseEvent ButtonClicked(Me, New EditorNotifyEventArgs(view, Nothing, r, c))
-                    RaiseEvent Change(Me, New ChangeEventArgs(view, r, c))
+                    RaiseEvent ButtonClicked(Me, New EditorNotifyEventArgs(r, c))
+                    RaiseEvent Change(Me, New ChangeEventArgs(r, c))
                 ElseIf TypeOf ct Is ComboBoxCellType Then
                     StartEditing(Nothing)
                     Dim cb = TryCast(editor, ComboBox)
@@ -774,7 +763,7 @@ Namespace FarPoint.Win.Spread
                 End If
             End If
             If TypeOf ct Is ButtonCellType AndAlso s.OperationMode <> OperationMode.ReadOnly Then
-                RaiseEvent ButtonClicked(Me, New EditorNotifyEventArgs(view, Nothing, r, c))
+                RaiseEvent ButtonClicked(Me, New EditorNotifyEventArgs(r, c))
             End If
         End Sub
 
@@ -839,7 +828,7 @@ Namespace FarPoint.Win.Spread
                 Dim c = resizeCol
                 resizeCol = -1
                 Capture = False
-                RaiseEvent ColumnWidthChanged(Me, New ColumnWidthChangedEventArgs({c}))
+                RaiseEvent ColumnWidthChanged(Me, New ColumnWidthChangedEventArgs)
             End If
         End Sub
 
@@ -847,7 +836,7 @@ Namespace FarPoint.Win.Spread
             MyBase.OnMouseDoubleClick(e)
             Dim r, c As Integer, ch, rh As Boolean
             If Sheet Is Nothing OrElse Not HitTest(e.Location, r, c, ch, rh) Then Return
-            Dim args As New CellClickEventArgs(New SpreadView(Me, Sheet), If(ch, -1, r), If(rh, -1, c), e.X, e.Y, e.Button, ch, rh)
+            Dim args As New CellClickEventArgs(If(ch, -1, r), If(rh, -1, c))
             RaiseEvent CellDoubleClick(Me, args)
             If Not args.Cancel AndAlso Not ch AndAlso Not rh AndAlso r >= 0 AndAlso c >= 0 AndAlso editor Is Nothing AndAlso CanEdit(Sheet, r, c) AndAlso Sheet.CellTypeAt(Sheet.Data, r, c).EditsInPlace Then StartEditing(Nothing)
         End Sub
@@ -879,9 +868,8 @@ Namespace FarPoint.Win.Spread
             Dim s = Sheet
             If s Is Nothing OrElse r < 0 OrElse c < 0 OrElse r >= s.RowCount OrElse c >= s.ColumnCount Then Return False
             StopEditing(True)
-            Dim view As New SpreadView(Me, s)
             If r <> s.ActiveRowIndex OrElse c <> s.ActiveColumnIndex Then
-                Dim leave As New LeaveCellEventArgs(view, s.ActiveRowIndex, s.ActiveColumnIndex, r, c)
+                Dim leave As New LeaveCellEventArgs(s.ActiveRowIndex, s.ActiveColumnIndex, r)
                 RaiseEvent LeaveCell(Me, leave)
                 If leave.Cancel Then Return False
             End If
@@ -892,13 +880,13 @@ Namespace FarPoint.Win.Spread
             If addToSelection Then s.AddSelection(range.Row, range.Column, range.RowCount, range.ColumnCount) Else s.ReplaceSelection(range)
             EnsureVisible(r, c)
             Invalidate()
-            If changed Then RaiseEvent EnterCell(Me, New EnterCellEventArgs(view, r, c))
+            If changed Then RaiseEvent EnterCell(Me, New EnterCellEventArgs(r, c))
             Return True
         End Function
 
         Friend Sub RaiseSelectionChanged(s As SheetView, range As Model.CellRange)
             If initializing OrElse range Is Nothing Then Return
-            RaiseEvent SelectionChanged(Me, New SelectionChangedEventArgs(New SpreadView(Me, s), range))
+            RaiseEvent SelectionChanged(Me, New SelectionChangedEventArgs(range))
         End Sub
 
         ' ---------------------------------------------------------------- filter and sort from the column header
@@ -918,7 +906,7 @@ Namespace FarPoint.Win.Spread
                            topRow = FrozenRows
                            UpdateScrollBars()
                            Invalidate()
-                           RaiseEvent AutoFilteredColumn(Me, New AutoFilteredColumnEventArgs(c, text))
+                           RaiseEvent AutoFilteredColumn(Me, New AutoFilteredColumnEventArgs(c))
                        End Sub
             menu.Items.Add("(All)", Nothing, Sub(o, ev) pick(Nothing))
             For Each v In values.Take(500)
@@ -949,7 +937,6 @@ Namespace FarPoint.Win.Spread
                 s.Data.RowList(i) = ordered(i).Row
                 s.RowHeader.Store.RowList(i) = ordered(i).Header
             Next
-            s.ColumnHeader.AutoSortIndex = c
             Invalidate()
         End Sub
 
@@ -959,7 +946,7 @@ Namespace FarPoint.Win.Spread
                 Case Keys.Left, Keys.Right, Keys.Up, Keys.Down, Keys.Enter, Keys.Escape, Keys.Home, Keys.End, Keys.PageUp, Keys.PageDown
                     Return True
                 Case Keys.Tab
-                    Return ProcessTabKey
+                    Return True
             End Select
             Return MyBase.IsInputKey(keyData)
         End Function
@@ -991,7 +978,7 @@ Namespace FarPoint.Win.Spread
             If TypeOf ct Is CheckBoxCellType Then
                 If e.KeyChar = " "c Then
                     s.SetValue(s.Data, s.ActiveRowIndex, s.ActiveColumnIndex, Not CheckBoxCellType.IsChecked(s.GetValue(s.Data, s.ActiveRowIndex, s.ActiveColumnIndex)))
-                    RaiseEvent ButtonClicked(Me, New EditorNotifyEventArgs(New SpreadView(Me, s), Nothing, s.ActiveRowIndex, s.ActiveColumnIndex))
+                    RaiseEvent ButtonClicked(Me, New EditorNotifyEventArgs(s.ActiveRowIndex, s.ActiveColumnIndex))
                 End If
                 Return
             End If
@@ -1155,7 +1142,7 @@ Namespace FarPoint.Win.Spread
             Catch
             End Try
             If data Is Nothing OrElse Not data.GetDataPresent(DataFormats.Text) Then Return
-            Dim args As New ClipboardPastingEventArgs(data, ClipboardPasteOptions.All)
+            Dim args As New ClipboardPastingEventArgs
             RaiseEvent ClipboardPasting(Me, args)
             If args.Handled Then Return
             Dim text = CStr(data.GetData(DataFormats.Text)).TrimEnd(ControlChars.Cr, ControlChars.Lf)
@@ -1181,16 +1168,8 @@ Namespace FarPoint.Win.Spread
                 Return If(editor Is Nothing, Nothing, editType.ReadEditor(editor))
             End Get
         End Property
-        Public ReadOnly Property EditMode As Boolean
-            Get
-                Return editor IsNot Nothing
-            End Get
-        End Property
 
         ''' <summary>Opens the editor of the active cell's type over the cell; initial text replaces the value.</summary>
-        Public Sub StartCellEditing()
-            StartEditing(Nothing)
-        End Sub
         Private Sub StartEditing(initialText As String)
             Dim s = Sheet
             If s Is Nothing OrElse editor IsNot Nothing Then Return
@@ -1255,7 +1234,7 @@ Namespace FarPoint.Win.Spread
                 End If
             End If
             Invalidate()
-            If initialText IsNot Nothing Then RaiseEvent EditChange(Me, New EditorNotifyEventArgs(New SpreadView(Me, s), editor, r, c))
+            If initialText IsNot Nothing Then RaiseEvent EditChange(Me, New EditorNotifyEventArgs(r, c))
         End Sub
 
         Friend Sub PlaceEditor()
@@ -1296,7 +1275,7 @@ Namespace FarPoint.Win.Spread
                 ct.LastEditorValue = value
                 If Not Object.Equals(value, editOriginal) AndAlso Not Object.Equals(ct.Format(value), ct.Format(editOriginal)) OrElse (value Is Nothing) <> (editOriginal Is Nothing) Then
                     s.SetValue(s.Data, r, c, value)
-                    RaiseEvent Change(Me, New ChangeEventArgs(New SpreadView(Me, s), r, c))
+                    RaiseEvent Change(Me, New ChangeEventArgs(r, c))
                 End If
             End If
             ed.Visible = False
@@ -1304,9 +1283,6 @@ Namespace FarPoint.Win.Spread
             Controls.Remove(ed)
             If IsHandleCreated Then BeginInvoke(New Action(AddressOf ed.Dispose)) Else ed.Dispose()
             Invalidate()
-        End Sub
-        Public Sub StopCellEditing()
-            StopEditing(True)
         End Sub
 
         Private Sub Editor_KeyDown(sender As Object, e As KeyEventArgs)
@@ -1339,17 +1315,17 @@ Namespace FarPoint.Win.Spread
         End Sub
         Private Sub Editor_TextChanged(sender As Object, e As EventArgs)
             If loadingEditor OrElse sender IsNot editor Then Return
-            RaiseEvent EditChange(Me, New EditorNotifyEventArgs(New SpreadView(Me, editSheet), editor, editRow, editCol))
+            RaiseEvent EditChange(Me, New EditorNotifyEventArgs(editRow, editCol))
         End Sub
         Private Sub Combo_SelectedIndexChanged(sender As Object, e As EventArgs)
             If loadingEditor OrElse sender IsNot editor Then Return
-            RaiseEvent ComboSelChange(Me, New EditorNotifyEventArgs(New SpreadView(Me, editSheet), editor, editRow, editCol))
+            RaiseEvent ComboSelChange(Me, New EditorNotifyEventArgs(editRow, editCol))
         End Sub
         Private Sub Combo_DropDownClosed(sender As Object, e As EventArgs)
             If sender IsNot editor Then Return
             Dim ed = editor, s = editSheet, r = editRow, c = editCol
             StopEditing(True)
-            RaiseEvent ComboCloseUp(Me, New EditorNotifyEventArgs(New SpreadView(Me, s), ed, r, c))
+            RaiseEvent ComboCloseUp(Me, New EditorNotifyEventArgs(r, c))
         End Sub
 
         Protected Overrides Sub OnGotFocus(e As EventArgs)

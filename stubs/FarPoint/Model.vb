@@ -136,17 +136,6 @@ Namespace FarPoint.Win.Spread
             Next
             For i = 1 To count : ColList.Insert(index, New AxisData) : Next
         End Sub
-        Public Sub RemoveColumns(index As Integer, count As Integer)
-            If index < 0 OrElse index >= ColList.Count Then Return
-            count = Math.Min(count, ColList.Count - index)
-            For Each r In RowList
-                If r.Cells Is Nothing Then Continue For
-                For Each k In r.Cells.Keys.Where(Function(x) x >= index AndAlso x < index + count).ToList() : r.Cells.Remove(k) : Next
-                Dim moved = r.Cells.Where(Function(p) p.Key >= index + count).OrderBy(Function(p) p.Key).ToList()
-                For Each p In moved : r.Cells.Remove(p.Key) : r.Cells(p.Key - count) = p.Value : Next
-            Next
-            ColList.RemoveRange(index, count)
-        End Sub
         Public Function RowHeight(r As Integer) As Single
             Dim a = RowAt(r)
             If a IsNot Nothing AndAlso a.Size >= 0 Then Return a.Size
@@ -251,16 +240,6 @@ Namespace FarPoint.Win.Spread
             Next
             store.Sheet?.Repaint()
         End Sub
-        Public ReadOnly Property Row As Row
-            Get
-                Return New Row(store, r1)
-            End Get
-        End Property
-        Public ReadOnly Property Column As Column
-            Get
-                Return New Column(store, c1)
-            End Get
-        End Property
         Public Property Value As Object
             Get
                 Return store.Sheet.GetValue(store, r1, c1)
@@ -503,11 +482,6 @@ Namespace FarPoint.Win.Spread
             End If
             store.Sheet?.Repaint()
         End Sub
-        Public ReadOnly Property Index As Integer
-            Get
-                Return index1
-            End Get
-        End Property
         Public Property Width As Single
             Get
                 Return If(isDefault, If(store.ColDefault.Size >= 0, store.ColDefault.Size, store.DefaultColumnWidth), store.ColumnWidth(index1))
@@ -560,14 +534,6 @@ Namespace FarPoint.Win.Spread
             End Get
             Set(v As Color)
                 Each_(Sub(a) a.BackColor = v)
-            End Set
-        End Property
-        Public Property ForeColor As Color
-            Get
-                Return Data.ForeColor
-            End Get
-            Set(v As Color)
-                Each_(Sub(a) a.ForeColor = v)
             End Set
         End Property
         Public Property Font As Font
@@ -634,14 +600,6 @@ Namespace FarPoint.Win.Spread
                 Each_(Sub(a) a.Tag = v)
             End Set
         End Property
-        Public Property DataField As String
-            Get
-                Return Data.DataField
-            End Get
-            Set(v As String)
-                Each_(Sub(a) a.DataField = v)
-            End Set
-        End Property
         Public Property VisualStyles As FarPoint.Win.VisualStyles
             Get
                 Return Data.VisualStyles
@@ -693,9 +651,6 @@ Namespace FarPoint.Win.Spread
         Public Sub Add(index As Integer, count As Integer)
             store.Sheet.AddColumns(index, count)
         End Sub
-        Public Sub Remove(index As Integer, count As Integer)
-            store.Sheet.RemoveColumns(index, count)
-        End Sub
     End Class
 
     Public Class Row
@@ -722,25 +677,12 @@ Namespace FarPoint.Win.Spread
             End If
             store.Sheet?.Repaint()
         End Sub
-        Public ReadOnly Property Index As Integer
-            Get
-                Return index1
-            End Get
-        End Property
         Public Property Height As Single
             Get
                 Return If(isDefault, If(store.RowDefault.Size >= 0, store.RowDefault.Size, store.DefaultRowHeight), store.RowHeight(index1))
             End Get
             Set(v As Single)
                 Each_(Sub(a) a.Size = v)
-            End Set
-        End Property
-        Public Property Label As String
-            Get
-                Return store.Sheet.RowLabel(index1)
-            End Get
-            Set(v As String)
-                For i = index1 To index2 : store.Sheet.SetRowLabel(i, v) : Next
             End Set
         End Property
         Public Property Visible As Boolean
@@ -778,14 +720,6 @@ Namespace FarPoint.Win.Spread
                 Each_(Sub(a) a.BackColor = v)
             End Set
         End Property
-        Public Property ForeColor As Color
-            Get
-                Return Data.ForeColor
-            End Get
-            Set(v As Color)
-                Each_(Sub(a) a.ForeColor = v)
-            End Set
-        End Property
         Public Property Font As Font
             Get
                 Return Data.Font
@@ -816,22 +750,6 @@ Namespace FarPoint.Win.Spread
             End Get
             Set(v As FarPoint.Win.LineBorder)
                 Each_(Sub(a) a.Border = v)
-            End Set
-        End Property
-        Public Property Resizable As Boolean
-            Get
-                Return Data.Resizable
-            End Get
-            Set(v As Boolean)
-                Each_(Sub(a) a.Resizable = v)
-            End Set
-        End Property
-        Public Property Tag As Object
-            Get
-                Return Data.Tag
-            End Get
-            Set(v As Object)
-                Each_(Sub(a) a.Tag = v)
             End Set
         End Property
         Public Property VisualStyles As FarPoint.Win.VisualStyles
@@ -883,10 +801,10 @@ Namespace FarPoint.Win.Spread
             End Set
         End Property
         Public Sub Add(index As Integer, count As Integer)
-            store.Sheet.AddRows(index, count)
+            If store Is store.Sheet.Data Then store.Sheet.AddRows(index, count) Else store.InsertRows(index, count)
         End Sub
         Public Sub Remove(index As Integer, count As Integer)
-            store.Sheet.RemoveRows(index, count)
+            If store Is store.Sheet.Data Then store.Sheet.RemoveRows(index, count) Else store.RemoveRows(index, count)
         End Sub
     End Class
 
@@ -935,6 +853,5 @@ Namespace FarPoint.Win.Spread
         Public Property DefaultStyle As New StyleInfo
         Public Property HorizontalGridLine As New GridLine(GridLineType.Flat, Color.Gray)
         Public Property VerticalGridLine As New GridLine(GridLineType.Flat, Color.Gray)
-        Public Property AutoSortIndex As Integer = -1
     End Class
 End Namespace

@@ -58,7 +58,6 @@ Namespace FarPoint.Win.Spread
         Public Property SheetCornerStyle As StyleInfo
         Public Property GrayAreaBackColor As Color = SystemColors.ControlDark
         Public Property LockBackColor As Color = Color.Empty
-        Public Property LockForeColor As Color = Color.Empty
         Public Property SelectionBackColor As Color = Color.FromArgb(80, SystemColors.Highlight)
         Public Property SelectionForeColor As Color = Color.Empty
         Public Property SelectionPolicy As Model.SelectionPolicy = Model.SelectionPolicy.MultiRange
@@ -73,13 +72,11 @@ Namespace FarPoint.Win.Spread
         Public Property DataAutoCellTypes As Boolean = True
         Public Property DataAutoHeadings As Boolean = True
         Public Property AutoGenerateColumns As Boolean = True
-        Public Property DataMember As String
         Public Property VisualStyles As FarPoint.Win.VisualStyles = FarPoint.Win.VisualStyles.Auto
         Public Property PrintInfo As New PrintInfo
         Public Property RowFilter As IRowFilter
         Public Property Protect As Boolean = True
         Public Property StartingColumnNumber As Integer = 1
-        Public Property StartingRowNumber As Integer = 1
         Public Property GroupBarBackColor As Color = SystemColors.ControlDark
 
         Public ReadOnly Property Cells As Cells
@@ -148,18 +145,6 @@ Namespace FarPoint.Win.Spread
                 Return 0
             End Get
         End Property
-        Public ReadOnly Property NonEmptyColumnCount As Integer
-            Get
-                Dim m = -1
-                For Each row In Data.RowList
-                    If row.Cells Is Nothing Then Continue For
-                    For Each p In row.Cells
-                        If p.Key > m AndAlso HasContent(p.Value) Then m = p.Key
-                    Next
-                Next
-                Return m + 1
-            End Get
-        End Property
         Private Shared Function HasContent(d As CellData) As Boolean
             If d.Formula IsNot Nothing Then Return True
             If d.Value Is Nothing OrElse IsDBNull(d.Value) Then Return False
@@ -182,21 +167,6 @@ Namespace FarPoint.Win.Spread
             Set(v As Integer)
                 SetActiveCell(_activeRow, v)
             End Set
-        End Property
-        Public ReadOnly Property ActiveCell As Cell
-            Get
-                Return Cells(_activeRow, _activeColumn)
-            End Get
-        End Property
-        Public ReadOnly Property ActiveRow As Row
-            Get
-                Return Rows(_activeRow)
-            End Get
-        End Property
-        Public ReadOnly Property ActiveColumn As Column
-            Get
-                Return Columns(_activeColumn)
-            End Get
         End Property
         Public Sub SetActiveCell(row As Integer, column As Integer)
             SetActiveCell(row, column, True)
@@ -226,10 +196,7 @@ Namespace FarPoint.Win.Spread
             If index < 0 OrElse index >= selections.Count Then Return Nothing
             Return selections(index)
         End Function
-        Public Function GetSelections() As Model.CellRange()
-            Return selections.ToArray()
-        End Function
-        Public Sub AddSelection(row As Integer, column As Integer, rowCount As Integer, columnCount As Integer)
+        Friend Sub AddSelection(row As Integer, column As Integer, rowCount As Integer, columnCount As Integer)
             If SelectionPolicy = Model.SelectionPolicy.Single OrElse SelectionPolicy = Model.SelectionPolicy.Range Then selections.Clear()
             selections.Add(New Model.CellRange(row, column, rowCount, columnCount))
             Owner?.RaiseSelectionChanged(Me, selections(selections.Count - 1))
@@ -239,10 +206,6 @@ Namespace FarPoint.Win.Spread
             selections.Clear()
             If range IsNot Nothing Then selections.Add(range)
             Owner?.RaiseSelectionChanged(Me, range)
-            Repaint()
-        End Sub
-        Public Sub ClearSelection()
-            selections.Clear()
             Repaint()
         End Sub
         Public ReadOnly Property IsBlockSelected As Boolean
@@ -256,7 +219,7 @@ Namespace FarPoint.Win.Spread
         Public Function IsAnyCellInRowSelected(row As Integer) As Boolean
             Return selections.Any(Function(s) s.ContainsRow(row))
         End Function
-        Public Function IsAnyCellInColumnSelected(column As Integer) As Boolean
+        Friend Function IsAnyCellInColumnSelected(column As Integer) As Boolean
             Return selections.Any(Function(s) s.ContainsColumn(column))
         End Function
 
@@ -279,18 +242,12 @@ Namespace FarPoint.Win.Spread
             ClampActive()
             Repaint()
         End Sub
-        Public Sub AddColumns(column As Integer, count As Integer)
+
+        Friend Sub AddColumns(column As Integer, count As Integer)
             If count <= 0 Then Return
             Owner?.StopEditing(True)
             Data.InsertColumns(column, count)
             _columnHeader.Store.InsertColumns(column, count)
-            Repaint()
-        End Sub
-        Public Sub RemoveColumns(column As Integer, count As Integer)
-            Owner?.StopEditing(False)
-            Data.RemoveColumns(column, count)
-            _columnHeader.Store.RemoveColumns(column, count)
-            ClampActive()
             Repaint()
         End Sub
 
@@ -308,7 +265,7 @@ Namespace FarPoint.Win.Spread
                     If dataOnly Then
                         If d.Value IsNot Nothing Then
                             d.Value = Nothing
-                            If Not initializing Then RaiseEvent CellChanged(Me, New SheetViewEventArgs(Me, r, c))
+                            If Not initializing Then RaiseEvent CellChanged(Me, New SheetViewEventArgs(r, c))
                         End If
                     Else
                         ro.Cells.Remove(c)
@@ -342,7 +299,7 @@ Namespace FarPoint.Win.Spread
             If store Is Data Then
                 If Owner IsNot Nothing AndAlso Owner.IsEditing(Me, r, c) Then Owner.ReloadEditor()
                 WriteBack(r, c, v)
-                If raise AndAlso Not initializing AndAlso Not Object.Equals(old, v) Then RaiseEvent CellChanged(Me, New SheetViewEventArgs(Me, r, c))
+                If raise AndAlso Not initializing AndAlso Not Object.Equals(old, v) Then RaiseEvent CellChanged(Me, New SheetViewEventArgs(r, c))
             End If
             Repaint()
         End Sub
@@ -426,9 +383,6 @@ Namespace FarPoint.Win.Spread
         Public Function GetPreferredRowHeight(row As Integer) As Single
             Return PreferredHeight(Data, row)
         End Function
-        Public Function GetPreferredColumnWidth(column As Integer) As Single
-            Return PreferredWidth(Data, column)
-        End Function
 
         Friend Sub Repaint()
             If Not initializing Then Owner?.Invalidate()
@@ -450,9 +404,7 @@ Namespace FarPoint.Win.Spread
                     view = DirectCast(v, DataView)
                 ElseIf TypeOf v Is DataSet Then
                     Dim ds = DirectCast(v, DataSet)
-                    If Not String.IsNullOrEmpty(DataMember) AndAlso ds.Tables.Contains(DataMember) Then
-                        view = ds.Tables(DataMember).DefaultView
-                    ElseIf ds.Tables.Count > 0 Then
+                    If ds.Tables.Count > 0 Then
                         view = ds.Tables(0).DefaultView
                     End If
                 End If
@@ -552,7 +504,7 @@ Namespace FarPoint.Win.Spread
         End Function
 
         Friend Sub RaiseCellChanged(r As Integer, c As Integer)
-            RaiseEvent CellChanged(Me, New SheetViewEventArgs(Me, r, c))
+            RaiseEvent CellChanged(Me, New SheetViewEventArgs(r, c))
         End Sub
     End Class
 
@@ -566,11 +518,6 @@ Namespace FarPoint.Win.Spread
         Default Public ReadOnly Property Item(index As Integer) As SheetView
             Get
                 Return list(index)
-            End Get
-        End Property
-        Default Public ReadOnly Property Item(name As String) As SheetView
-            Get
-                Return list.FirstOrDefault(Function(s) s.SheetName = name)
             End Get
         End Property
         Public ReadOnly Property Count As Integer
@@ -587,15 +534,7 @@ Namespace FarPoint.Win.Spread
         Public Sub AddRange(sheets As SheetView())
             For Each s In sheets : Add(s) : Next
         End Sub
-        Public Sub Remove(sheet As SheetView)
-            list.Remove(sheet)
-            owner.Invalidate()
-        End Sub
-        Public Sub Clear()
-            list.Clear()
-            owner.Invalidate()
-        End Sub
-        Public Function IndexOf(sheet As SheetView) As Integer
+        Friend Function IndexOf(sheet As SheetView) As Integer
             Return list.IndexOf(sheet)
         End Function
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator

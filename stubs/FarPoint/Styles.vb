@@ -139,18 +139,11 @@ Namespace FarPoint.Win.Spread
         Public Property PageStart As Integer = 1
         Public Property PageEnd As Integer = 1
         Public Property ShowBorder As Boolean = True
-        Public Property ShowGrid As Boolean = True
-        Public Property ShowColumnHeaders As Boolean = True
-        Public Property ShowRowHeaders As Boolean = True
         Public Property ShowColor As Boolean = True
         Public Property ShowPrintDialog As Boolean
         Public Property Preview As Boolean
         Public Property UseMax As Boolean = True
         Public Property Margin As New PrintMargin
-        Public Property ZoomFactor As Single = 1
-        Public Property BestFitCols As Boolean
-        Public Property BestFitRows As Boolean
-        Public Property Centering As Integer
         Public Property Printer As String
         Public Property PaperSize As System.Drawing.Printing.PaperSize
         Public Property UseSmartPrint As Boolean
@@ -162,7 +155,5 @@ Namespace FarPoint.Win.Spread
         Public Property Right As Integer = 50
         Public Property Top As Integer = 50
         Public Property Bottom As Integer = 50
-        Public Property Header As Integer
-        Public Property Footer As Integer
     End Class
 End Namespace
