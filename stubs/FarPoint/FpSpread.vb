@@ -82,7 +82,6 @@ Namespace FarPoint.Win.Spread
         Public Property VisualStyles As FarPoint.Win.VisualStyles = FarPoint.Win.VisualStyles.Auto
         Public Property ButtonDrawMode As ButtonDrawModes = ButtonDrawModes.Always
         Public Property EditModeReplace As Boolean
-        Public Property EditModePermanent As Boolean
         Public Property RetainSelectionBlock As Boolean = True
         Public ReadOnly Property NamedStyles As New NamedStyleCollection
         Public Property ClipboardOptions As ClipboardOptions = ClipboardOptions.AllHeaders
@@ -758,7 +757,7 @@ Namespace FarPoint.Win.Spread
                     StartEditing(Nothing)
                     Dim cb = TryCast(editor, ComboBox)
                     If cb IsNot Nothing Then cb.DroppedDown = True
-                ElseIf wasActive OrElse EditModePermanent Then
+                ElseIf wasActive Then
                     StartEditing(Nothing)
                 End If
             End If

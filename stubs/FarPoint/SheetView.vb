@@ -509,7 +509,6 @@ Namespace FarPoint.Win.Spread
     End Class
 
     Public Class SheetViewCollection
-        Implements IEnumerable
         Private ReadOnly owner As FpSpread
         Private ReadOnly list As New List(Of SheetView)
         Friend Sub New(owner As FpSpread)
@@ -536,9 +535,6 @@ Namespace FarPoint.Win.Spread
         End Sub
         Friend Function IndexOf(sheet As SheetView) As Integer
             Return list.IndexOf(sheet)
-        End Function
-        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
-            Return list.GetEnumerator()
         End Function
     End Class
 End Namespace

@@ -2,12 +2,12 @@
 Namespace FarPoint.Win
     ''' <summary>A border drawn around a cell or row: colour, thickness and which sides.</summary>
     Public Class LineBorder
-        Public Property Color As Color
-        Public Property Thickness As Integer = 1
-        Public Property Left As Boolean = True
-        Public Property Top As Boolean = True
-        Public Property Right As Boolean = True
-        Public Property Bottom As Boolean = True
+        Private ReadOnly Color As Color
+        Private ReadOnly Thickness As Integer = 1
+        Private ReadOnly Left As Boolean = True
+        Private ReadOnly Top As Boolean = True
+        Private ReadOnly Right As Boolean = True
+        Private ReadOnly Bottom As Boolean = True
         Public Sub New(color As Color)
             Me.Color = color
         End Sub
@@ -78,10 +78,8 @@ Namespace FarPoint.Win.Spread
     End Class
 
     Public Class GridLine
-        Public Property Type As GridLineType = GridLineType.Flat
-        Public Property Color As Color = Color.LightGray
-        Public Sub New()
-        End Sub
+        Friend ReadOnly Type As GridLineType = GridLineType.Flat
+        Friend ReadOnly Color As Color = Color.LightGray
         Public Sub New(type As GridLineType, color As Color)
             Me.Type = type : Me.Color = color
         End Sub
@@ -89,8 +87,8 @@ Namespace FarPoint.Win.Spread
 
     ''' <summary>A key with its modifiers, as put into an input map.</summary>
     Public Class Keystroke
-        Public ReadOnly Property KeyCode As Keys
-        Public ReadOnly Property Modifiers As Keys
+        Private ReadOnly KeyCode As Keys
+        Private ReadOnly Modifiers As Keys
         Public Sub New(keyCode As Keys, modifiers As Keys)
             Me.KeyCode = keyCode : Me.Modifiers = modifiers
         End Sub
@@ -105,14 +103,11 @@ Namespace FarPoint.Win.Spread
 
     ''' <summary>A named action the grid carries out for a key.</summary>
     Public Class SpreadActions
-        Public ReadOnly Property Name As String
+        Private ReadOnly Name As String
         Private Sub New(name As String)
             Me.Name = name
         End Sub
         Public Shared ReadOnly StartEditing As New SpreadActions("StartEditing")
-        Public Shared ReadOnly MoveToNextColumn As New SpreadActions("MoveToNextColumn")
-        Public Shared ReadOnly MoveToNextRow As New SpreadActions("MoveToNextRow")
-        Public Shared ReadOnly None As New SpreadActions("None")
     End Class
 
     Public Class InputMap
