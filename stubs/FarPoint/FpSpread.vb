@@ -1017,10 +1017,10 @@ Namespace FarPoint.Win.Spread
                         MoveBy(1, 0)
                     End If
                     Return True
-                Case Keys.Up : MoveBy(-1, 0) : Return True
-                Case Keys.Down : MoveBy(1, 0) : Return True
-                Case Keys.Left : MoveBy(0, -1) : Return True
-                Case Keys.Right : MoveBy(0, 1) : Return True
+                Case Keys.Up, Keys.Down, Keys.Left, Keys.Right
+                    Dim dr = If(key = Keys.Up, -1, If(key = Keys.Down, 1, 0)), dc = If(key = Keys.Left, -1, If(key = Keys.Right, 1, 0))
+                    If shift AndAlso editor Is Nothing AndAlso AllowsBlocks(s) Then ExtendBy(dr, dc) Else MoveBy(dr, dc)
+                    Return True
                 Case Keys.PageDown : MoveBy(Math.Max(1, VisibleRows().Count - 1), 0) : Return True
                 Case Keys.PageUp : MoveBy(-Math.Max(1, VisibleRows().Count - 1), 0) : Return True
                 Case Keys.Home
@@ -1064,6 +1064,24 @@ Namespace FarPoint.Win.Spread
                 If n >= 0 Then c = n
             End If
             If r <> s.ActiveRowIndex OrElse c <> s.ActiveColumnIndex Then MoveTo(r, c, False) Else StopEditing(True)
+        End Sub
+        Friend Sub SetAnchor(r As Integer, c As Integer)
+            anchorRow = r : anchorCol = c
+        End Sub
+        ''' <summary>Shift+arrow: the active cell moves and the block from the anchor to it is selected.</summary>
+        Private Sub ExtendBy(dr As Integer, dc As Integer)
+            Dim s = Sheet
+            Dim r = s.ActiveRowIndex, c = s.ActiveColumnIndex
+            If dr <> 0 Then r = If(NextVisibleRow(s, r, dr) >= 0, NextVisibleRow(s, r, dr), r)
+            If dc <> 0 Then c = If(NextVisibleCol(s, c, dc) >= 0, NextVisibleCol(s, c, dc), c)
+            s.MoveActive(r, c)
+            If RowSelecting(s) Then
+                s.ReplaceSelection(New Model.CellRange(Math.Min(anchorRow, r), -1, Math.Abs(r - anchorRow) + 1, -1))
+            Else
+                s.ReplaceSelection(New Model.CellRange(Math.Min(anchorRow, r), Math.Min(anchorCol, c), Math.Abs(r - anchorRow) + 1, Math.Abs(c - anchorCol) + 1))
+            End If
+            EnsureVisible(r, c)
+            Invalidate()
         End Sub
         Private Function TabStopAt(s As SheetView, r As Integer, c As Integer) As Boolean
             Dim d = s.Data.CellAt(r, c, False)

@@ -174,6 +174,7 @@ Namespace FarPoint.Win.Spread
         Public Sub SetActiveCell(row As Integer, column As Integer, clearSelection As Boolean)
             Owner?.StopEditing(True)
             _activeRow = row : _activeColumn = column
+            Owner?.SetAnchor(row, column)
             If clearSelection Then selections.Clear()
             Owner?.EnsureVisible(row, column)
             Repaint()
