@@ -430,6 +430,8 @@ Namespace FarPoint.Win.Spread
         Private Sub UpdateScrollBars()
             Dim s = Sheet
             If s Is Nothing Then vScroll.Visible = False : hScroll.Visible = False : Return
+            topRow = Math.Max(FrozenRows, Math.Min(topRow, s.RowCount - 1))
+            leftCol = Math.Max(FrozenCols, Math.Min(leftCol, s.ColumnCount - 1))
             Dim totalH = 0, totalW = 0
             For r = 0 To s.RowCount - 1
                 If RowShown(s, r) Then totalH += CInt(s.Data.RowHeight(r))
@@ -495,6 +497,11 @@ Namespace FarPoint.Win.Spread
             Dim s = Sheet
             g.Clear(If(BackColor.A = 0, SystemColors.Control, BackColor))
             If s Is Nothing Then Return
+            If layoutDirty Then
+                layoutDirty = False
+                UpdateScrollBars()
+                PlaceEditor()
+            End If
             Dim area = DataArea
             Dim rows = VisibleRows(), cols = VisibleCols()
             Dim gray = s.GrayAreaBackColor
@@ -1065,6 +1072,13 @@ Namespace FarPoint.Win.Spread
             End If
             If r <> s.ActiveRowIndex OrElse c <> s.ActiveColumnIndex Then MoveTo(r, c, False) Else StopEditing(True)
         End Sub
+        Private layoutDirty As Boolean
+        ''' <summary>A sheet changed: repaint, and fit the scroll bars to it before the next paint.</summary>
+        Friend Sub SheetChanged()
+            layoutDirty = True
+            Invalidate()
+        End Sub
+
         Friend Sub SetAnchor(r As Integer, c As Integer)
             anchorRow = r : anchorCol = c
         End Sub

@@ -386,7 +386,7 @@ Namespace FarPoint.Win.Spread
         End Function
 
         Friend Sub Repaint()
-            If Not initializing Then Owner?.Invalidate()
+            If Not initializing Then Owner?.SheetChanged()
         End Sub
 
         ' ---------------------------------------------------------------- data binding
