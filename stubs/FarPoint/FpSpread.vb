@@ -1265,7 +1265,13 @@ Namespace FarPoint.Win.Spread
                 End If
             End If
             Invalidate()
-            If initialText IsNot Nothing Then RaiseEvent EditChange(Me, New EditorNotifyEventArgs(r, c))
+            If initialText IsNot Nothing Then
+                If combo IsNot Nothing AndAlso combo.SelectedIndex >= 0 Then
+                    RaiseEvent ComboSelChange(Me, New EditorNotifyEventArgs(r, c))
+                Else
+                    RaiseEvent EditChange(Me, New EditorNotifyEventArgs(r, c))
+                End If
+            End If
         End Sub
 
         Friend Sub PlaceEditor()
