@@ -360,9 +360,11 @@ Namespace FarPoint.Win.Spread
             Dim f = If(Owner?.Font, Control.DefaultFont)
             Dim w As Single = 20
             Dim last = If(store Is Data, NonEmptyRowCount, store.RowCount)
-            For r = 0 To Math.Min(last, 5000) - 1
-                Dim t = GetText(store, r, c)
-                If t <> "" Then w = Math.Max(w, TextRenderer.MeasureText(t, If(store.EffFont(r, c), f)).Width + 6)
+            ' the longest texts of the first rows decide; measuring every row of a large sheet is slow
+            Dim texts = Enumerable.Range(0, Math.Min(last, 2000)).Select(Function(r) Tuple.Create(GetText(store, r, c), store.EffFont(r, c))).
+                Where(Function(x) x.Item1 <> "").OrderByDescending(Function(x) x.Item1.Length).Take(20)
+            For Each x In texts
+                w = Math.Max(w, TextRenderer.MeasureText(x.Item1, If(x.Item2, f)).Width + 6)
             Next
             If store Is Data Then
                 Dim lbl = ColumnLabel(c)
