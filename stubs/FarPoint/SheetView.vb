@@ -231,6 +231,7 @@ Namespace FarPoint.Win.Spread
             Data.InsertRows(row, count)
             _rowHeader.Store.InsertRows(row, count)
             Repaint()
+            If Not initializing Then RaiseEvent RowChanged(Me, New SheetViewEventArgs(row, -1))
         End Sub
         Public Sub AddUnboundRows(row As Integer, count As Integer)
             AddRows(row, count)
@@ -242,6 +243,7 @@ Namespace FarPoint.Win.Spread
             _rowHeader.Store.RemoveRows(row, count)
             ClampActive()
             Repaint()
+            If Not initializing Then RaiseEvent RowChanged(Me, New SheetViewEventArgs(row, -1))
         End Sub
 
         Friend Sub AddColumns(column As Integer, count As Integer)
