@@ -650,7 +650,8 @@ Namespace FarPoint.Win.Spread
             If TypeOf ct Is ButtonCellType Then
                 Dim bt = DirectCast(ct, ButtonCellType)
                 Dim br = Rectangle.Inflate(rect, -1, -1)
-                If br.Width > 2 AndAlso br.Height > 2 Then ControlPaint.DrawButton(g, br, ButtonState.Normal)
+                Dim onlyCurrent = (ButtonDrawMode And ButtonDrawModes.CurrentCell) = ButtonDrawModes.CurrentCell
+                If br.Width > 2 AndAlso br.Height > 2 AndAlso (Not onlyCurrent OrElse (r = s.ActiveRowIndex AndAlso c = s.ActiveColumnIndex)) Then ControlPaint.DrawButton(g, br, ButtonState.Normal)
                 TextRenderer.DrawText(g, If(String.IsNullOrEmpty(bt.Text), s.GetText(s.Data, r, c), bt.Text), fnt, br, SystemColors.ControlText, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter Or TextFormatFlags.NoPrefix)
                 Return
             End If
