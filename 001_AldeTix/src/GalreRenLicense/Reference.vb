@@ -73,6 +73,16 @@ Namespace GalreRenLicense
         Public Function UpdateRegisteredUserProfile(ByVal MobileNo As String, ByVal OTP As String, ByVal objUser As FreeLicenseRegisteredUser) As System.Xml.XmlNode
             Return CType(Me.Invoke("UpdateRegisteredUserProfile", New Object() {MobileNo, OTP, objUser})(0), System.Xml.XmlNode)
         End Function
+
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/GetTPCRNInfo", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)> _
+        Public Function GetTPCRNInfo(ByVal TPCRN As String, ByVal Password As String) As System.Xml.XmlNode
+            Return CType(Me.Invoke("GetTPCRNInfo", New Object() {TPCRN, Password})(0), System.Xml.XmlNode)
+        End Function
+
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/UpdateProfile", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)> _
+        Public Function UpdateProfile(ByVal TPCRN As String, ByVal Password As String, ByVal objProfileInfo As ProfileInfo) As System.Xml.XmlNode
+            Return CType(Me.Invoke("UpdateProfile", New Object() {TPCRN, Password, objProfileInfo})(0), System.Xml.XmlNode)
+        End Function
     End Class
 
     ''' <summary>
@@ -82,6 +92,17 @@ Namespace GalreRenLicense
     Public Class FreeLicenseRegisteredUser
         Public MobileNo, EmailID, CompanyName, PrefixCP, ContactPerson, STDCode, PhoneNo, GSTIN As String
         Public Address1, Address2, Address3, City, State, Pin, Profession, Website, Remark, OrgType As String
+    End Class
+
+    ''' <summary>
+    ''' A licensed user's profile, as UpdateProfile sends it.
+    ''' </summary>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://tempuri.org/")> _
+    Public Class ProfileInfo
+        Public CompanyName, PrefixCP1, ContactPerson1, MobileNo1, PrefixCP2, ContactPerson2, MobileNo2, STDNo, PhoneNo, GSTIN As String
+        Public Address1, Address2, Address3, City, Pin, Profession, Email As String
+        Public NoOfTaxPayer As Integer
+        Public InterestedGSTDesktop, InterestedGSTWeb, InterestedCloudDB, InstalledGSTDesktopAppl As Boolean
     End Class
 
     ''' <summary>
