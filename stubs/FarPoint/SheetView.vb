@@ -354,9 +354,6 @@ Namespace FarPoint.Win.Spread
             If t = "" AndAlso _rowHeader.AutoText = HeaderAutoText.Numbers Then Return (r + 1).ToString()
             Return t
         End Function
-        Friend Sub SetRowLabel(r As Integer, text As String)
-            SetValue(_rowHeader.Store, r, _rowHeader.Store.ColumnCount - 1, text)
-        End Sub
 
         Friend Function PreferredWidth(store As CellStore, c As Integer) As Single
             Dim f = If(Owner?.Font, Control.DefaultFont)
@@ -508,9 +505,6 @@ Namespace FarPoint.Win.Spread
             End Try
         End Function
 
-        Friend Sub RaiseCellChanged(r As Integer, c As Integer)
-            RaiseEvent CellChanged(Me, New SheetViewEventArgs(r, c))
-        End Sub
     End Class
 
     Public Class SheetViewCollection
