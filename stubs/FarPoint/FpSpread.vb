@@ -1291,14 +1291,6 @@ Namespace FarPoint.Win.Spread
             End If
         End Sub
 
-        Friend Sub ReloadEditor()
-            If editor Is Nothing OrElse loadingEditor Then Return
-            loadingEditor = True
-            editType.LoadEditor(editor, editSheet.Data.CellAt(editRow, editCol, False)?.Value)
-            Dim tb = TryCast(editor, TextBoxBase)
-            If tb IsNot Nothing Then tb.SelectionStart = tb.TextLength
-            loadingEditor = False
-        End Sub
 
         ''' <summary>Closes the editor; with commit, its value goes into the cell and Change is raised.</summary>
         Friend Sub StopEditing(commit As Boolean)

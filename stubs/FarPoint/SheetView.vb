@@ -300,7 +300,6 @@ Namespace FarPoint.Win.Spread
             Dim old = d.Value
             d.Value = v
             If store Is Data Then
-                If Owner IsNot Nothing AndAlso Owner.IsEditing(Me, r, c) Then Owner.ReloadEditor()
                 WriteBack(r, c, v)
                 If raise AndAlso Not initializing AndAlso Not Object.Equals(old, v) Then RaiseEvent CellChanged(Me, New SheetViewEventArgs(r, c))
             End If
