@@ -1304,6 +1304,8 @@ Namespace FarPoint.Win.Spread
             If commit Then
                 ct.LastEditorValue = value
                 If Not Object.Equals(value, editOriginal) AndAlso Not Object.Equals(ct.Format(value), ct.Format(editOriginal)) OrElse (value Is Nothing) <> (editOriginal Is Nothing) Then
+                    Dim d = s.Data.CellAt(r, c, False)
+                    If d IsNot Nothing Then d.Formula = Nothing ' what the user types replaces a formula
                     s.SetValue(s.Data, r, c, value)
                     RaiseEvent Change(Me, New ChangeEventArgs(r, c))
                 End If
