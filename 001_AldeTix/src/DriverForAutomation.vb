@@ -52,7 +52,7 @@ Public Class DriverForAutomation
             ' Mode settings differ between zones.
             ieOption.IgnoreZoomLevel = True
             ' Unexpected alerts are accepted automatically instead of failing the next command.
-            ieOption.UnexpectedAlertBehavior = InternetExplorerUnexpectedAlertBehavior.Accept
+            ieOption.UnhandledPromptBehavior = UnhandledPromptBehavior.Accept
             ieOption.IntroduceInstabilityByIgnoringProtectedModeSettings = True
             serviceforIE.HideCommandPromptWindow = True
             driver = New InternetExplorerDriver(serviceforIE, ieOption)
@@ -1083,7 +1083,7 @@ Public Class DriverForAutomation
     ''' <returns>List</returns>
     Public Function GetHtmlDocumentByxPath(Element As String) As List(Of IWebElement)
         On Error Resume Next
-        GetHtmlDocumentByxPath = driver.FindElements(By.XPath(Element))
+        GetHtmlDocumentByxPath = driver.FindElements(By.XPath(Element)).ToList()
 
         Return GetHtmlDocumentByxPath
     End Function

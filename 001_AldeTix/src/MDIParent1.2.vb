@@ -61,32 +61,14 @@ Permission:
 
             ' Disabled only after Show(), so the form's own Load handling has already run and
             ' cannot undo these settings.
-            frmTDSNew.btnCalculateInterest.Enabled = False
-            frmTDSNew.btnCalculateInterest2.Enabled = False
-            frmTDSNew.btnCopyAddress.Enabled = False
-            frmTDSNew.btnDeducteeMaster.Enabled = False
-            frmTDSNew.btnDownloadChallanIE.Enabled = False
-            frmTDSNew.btnDownloadConsolidateFile.Enabled = False
-            frmTDSNew.btnETDS.Enabled = False
-            frmTDSNew.btnExportInterest.Enabled = False
-            frmTDSNew.btnFillFromChallan.Enabled = False
-            frmTDSNew.btnFillFromMaster.Enabled = False
-            frmTDSNew.btnForm27A.Enabled = False
             frmTDSNew.btnImportTextFile.Enabled = False
-            frmTDSNew.btnOpenError.Enabled = False
-            frmTDSNew.btnPreviewPrintInterest.Enabled = False
-            frmTDSNew.btnRefreshTotal.Enabled = False
             frmTDSNew.btnSave.Enabled = False
-            frmTDSNew.btnValidateData.Enabled = False
             frmTDSNew.btnVerifyChallan.Enabled = False
-            frmTDSNew.btnVerifyPAN.Enabled = False
             frmTDSNew.sprChallan_Sheet1.OperationMode = OperationMode.ReadOnly
-            frmTDSNew.sprTDS_Sheet1.OperationMode = OperationMode.ReadOnly
             ' This stays in effect to the end of the sub, so a failure clearing either context
             ' menu is ignored and the form still opens.
             On Error Resume Next
             frmTDSNew.sprChallan.ContextMenu = Nothing
-            frmTDSNew.sprTDS.ContextMenu = Nothing
         Else
             Exit Sub
         End If

@@ -368,37 +368,19 @@ On Error Resume Next
                 frm27Q.lblOldAssesseeNo.Text = frmAssesseeIndex.lblOldAssesseeNo.Text
                 frm27Q.Show()
                 frm27Q.BringToFront()
-                frm27Q.btnCalculateInterest.Enabled = False
-                frm27Q.btnCalculateInterest2.Enabled = False
-                frm27Q.btnCopyAddress.Enabled = False
-                frm27Q.btnDeducteeMaster.Enabled = False
                 frm27Q.btnDownloadChallan.Enabled = False
-                frm27Q.btnDownloadConsolidateFile.Enabled = False
-                frm27Q.btnETDS.Enabled = False
-                frm27Q.btnExportInterest.Enabled = False
-                frm27Q.btnFillFromChallan.Enabled = False
-                frm27Q.btnFillFromMaster.Enabled = False
-                frm27Q.btnForm27A.Enabled = False
                 frm27Q.btnImportTextFile.Enabled = False
-                frm27Q.btnOpenError.Enabled = False
-                frm27Q.btnPreviewPrintInterest.Enabled = False
-                frm27Q.btnRefreshTotal.Enabled = False
                 frm27Q.btnSave.Enabled = False
-                frm27Q.btnTDSRemoveSplChar.Enabled = False
-                frm27Q.btnValidateData.Enabled = False
                 frm27Q.btnVerifyChallan.Enabled = False
-                frm27Q.btnVerifyPAN.Enabled = False
                 ' Disabling buttons does not stop typing in the grids. ReadOnly operation mode
                 ' blocks cell editing on both the challan sheet and the TDS sheet.
                 frm27Q.sprChallan_Sheet1.OperationMode = FarPoint.Win.Spread.OperationMode.ReadOnly
-                frm27Q.sprTDS_Sheet1.OperationMode = FarPoint.Win.Spread.OperationMode.ReadOnly
 ' From here to the end of the procedure, a runtime error moves on to the next statement instead of
 ' stopping the handler.
 On Error Resume Next
                 ' Removing the context menus takes away the right-click actions on both grids,
                 ' which the disabled buttons do not cover.
                 frm27Q.sprChallan.ContextMenu = Nothing
-                frm27Q.sprTDS.ContextMenu = Nothing
 
             Else
                 Dim frm27Q As New frmForm144_27Q

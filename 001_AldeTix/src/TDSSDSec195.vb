@@ -197,7 +197,7 @@ Module TDSSDSec195
                 Dim ns As New XmlSerializerNamespaces()
                 ns.Add("ns2", "http://incometaxindiaefiling.gov.in/DigitalSignature/Signature")
 #Disable Warning BC42016 ' Conversion from 'Utf8StringWriter' to 'TextWriter' implicit.
-                Using xmlWriter As XmlWriter = Xml.XmlWriter.Create(stringWriter, settings)
+                Using xmlWriter As XmlWriter = System.Xml.XmlWriter.Create(stringWriter, settings)
 #Enable Warning BC42016 ' Conversion from 'Utf8StringWriter' to 'TextWriter' implicit.
                     ' The declaration is written by hand so it states standalone="yes".
                     xmlWriter.WriteProcessingInstruction("xml", "version=""1.0"" encoding=""UTF-8"" standalone=""yes""")
@@ -224,7 +224,7 @@ Module TDSSDSec195
                 Dim ns As New XmlSerializerNamespaces()
                 ns.Add("ns2", "http://incometaxindiaefiling.gov.in/DigitalSignature/Signature")
 #Disable Warning BC42016 ' Conversion from 'Utf8StringWriter' to 'TextWriter' implicit.
-                Using xmlWriter As XmlWriter = Xml.XmlWriter.Create(stringWriter, settings)
+                Using xmlWriter As XmlWriter = System.Xml.XmlWriter.Create(stringWriter, settings)
 #Enable Warning BC42016 ' Conversion from 'Utf8StringWriter' to 'TextWriter' implicit.
                     xmlWriter.WriteProcessingInstruction("xml", "version=""1.0"" encoding=""UTF-8"" standalone=""yes""")
                     serializer.Serialize(xmlWriter, SignDetailOther, ns)
@@ -252,7 +252,7 @@ Module TDSSDSec195
                 ' The outer envelope uses a different namespace from the inner signature details.
                 ns.Add("ns2", "http://incometaxindiaefiling.gov.in/DigitalSignature")
 #Disable Warning BC42016 ' Conversion from 'Utf8StringWriter' to 'TextWriter' implicit.
-                Using xmlWriter As XmlWriter = Xml.XmlWriter.Create(stringWriter, settings)
+                Using xmlWriter As XmlWriter = System.Xml.XmlWriter.Create(stringWriter, settings)
 #Enable Warning BC42016 ' Conversion from 'Utf8StringWriter' to 'TextWriter' implicit.
                     xmlWriter.WriteProcessingInstruction("xml", "version=""1.0"" encoding=""UTF-8"" standalone=""yes""")
                     serializer.Serialize(xmlWriter, signFileDetail, ns)

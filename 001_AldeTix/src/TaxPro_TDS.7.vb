@@ -55,7 +55,7 @@ Partial Module GalreRen_TDS
                     If blnForm = True Then
                         blnPanValue = False
                     Else
-                        blnPanValue = CheckPANExist(strPAN)
+                        blnPanValue = PANValidation.CheckPANExist(strPAN)
                     End If
                 End If
             End If

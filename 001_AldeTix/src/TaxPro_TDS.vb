@@ -124,11 +124,6 @@ Partial Module GalreRen_TDS
     Public strDefaultLinkDescription As String
     Public strDefaultLink As String
     Public TaxProUtility As TPITTDSTools.TaxProTools
-    Public ReadOnly Property GalreRenUtility As TPITTDSTools.TaxProTools
-        Get
-            Return TaxProUtility
-        End Get
-    End Property
     Public strCnTaxProiConnect As String
     Public blnAskForBackup As Boolean
     Public blnPrintFileNo As Boolean

@@ -8,7 +8,7 @@ Imports System.Data.OleDb
 Public Class clsFreeRegDate
     Public Function FreeRegDateExperied(ByVal strMob As String, ByVal streMail As String) As Boolean
         FreeRegDateExperied = False
-        Dim url As String = "https://products.vendor.example/api/ProductRegistration?ProductCode=ETDSSTND&RegisteredEmailID=" & HttpUtility.UrlEncode(streMail) & "&RegisteredMobileNo=" & strMob & "&SiteKey=" & HttpUtility.UrlEncode(GetServerBoundSiteKey()) & "&PCName=" & HttpUtility.UrlEncode(Environment.MachineName) & "&NoOfAssessee=" & NoOfAssessee().ToString
+        Dim url As String = "https://products.vendor.example/api/ProductRegistration?ProductCode=ETDSSTND&RegisteredEmailID=" & System.Web.HttpUtility.UrlEncode(streMail) & "&RegisteredMobileNo=" & strMob & "&SiteKey=" & System.Web.HttpUtility.UrlEncode(CISPLLicense.LicenseKey.GetServerBoundSiteKey()) & "&PCName=" & System.Web.HttpUtility.UrlEncode(Environment.MachineName) & "&NoOfAssessee=" & NoOfAssessee().ToString
         Dim client As New RestClient
         Dim request As New RestRequest
         Dim response As New RestResponse

@@ -13,12 +13,11 @@ Public Class clsReadAckPdF
         ' empty instead of stopping the import.
         On Error Resume Next
 
-        Dim pdfRdr = New PdfReader(strFname)
+        Dim pdfRdr = UglyToad.PdfPig.PdfDocument.Open(strFname)
 
         Dim outputText As String = ""
-        Dim strategy As ITextExtractionStrategy = New SimpleTextExtractionStrategy()
         ' Only page 1 is read, so details on later pages are ignored.
-        outputText += (PdfTextExtractor.GetTextFromPage(pdfRdr, 1, strategy))  'Page Number
+        outputText += (UglyToad.PdfPig.DocumentLayoutAnalysis.TextExtractor.ContentOrderTextExtractor.GetText(pdfRdr.GetPage(1)))  'Page Number
         Dim PdfText As String = outputText.ToString
 
         Dim arrLines As String() = System.Text.RegularExpressions.Regex.Split(PdfText, "\n")  'Grab whole text

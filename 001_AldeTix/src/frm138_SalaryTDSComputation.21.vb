@@ -231,7 +231,7 @@ ErrPart:     MsgBox("Error at frmSalaryTDSComputation : btnF12_Click " & vbCrLf 
     End Sub
 
     Private Sub EPaymentToolStripMenuItem_Click(sender As Object, e As EventArgs)
-        EPayment()
+        EPaymentToIncomeTaxPortalToolStripMenuItem_Click(sender, e)
     End Sub
 
 

@@ -170,7 +170,7 @@ Partial Public Class frm138_SalaryTDSComputation
         End If
         If TaxPro_TDS.LicenseType = TaxPro_TDS.License_Type.LIC_VERSION Then
             Select Case TaxPro_TDS.LicenseProduct
-                Case TaxPro_TDS.License_Product.eTDSStandard, TaxPro_TDS.License_Product.eTDSProfessional
+                Case TaxPro_TDS.License_Product.ETDS_STANDARD, TaxPro_TDS.License_Product.ETDS_PROFESSIONAL
                     MsgBox("FVU Generation From Computation is available only in e-TDS Corporate License.", MsgBoxStyle.Information)
                     Exit Sub
             End Select

@@ -267,7 +267,7 @@ Skip:
         lnNewRowDTRecord.Item("TDSSection") = strSection
         Dim lnSec As cls26QSecMasterCorporateModel
         ' When the section is not in lstSecMaster, NatureOfPayment is left unset.
-        lnSec = lstSecMaster.Where(Function(f) f.Section = strSection).FirstOrDefault
+        lnSec = lstSecMaster.Where(Function(f) f.TDSSection = strSection).FirstOrDefault
         If IsNothing(lnSec) = False Then
             lnNewRowDTRecord.Item("NatureOfPayment") = lnSec.NatureOfPayment
         End If

@@ -4,7 +4,7 @@ Partial Public Class frm140_NonSalaryTDS
     Inherits System.Windows.Forms.Form
 
     Private Sub EPaymentToolStripMenuItem_Click(sender As Object, e As EventArgs)
-        EPayment()
+        EPaymentToIncomeTaxPortalToolStripMenuItem_Click(sender, e)
     End Sub
 
     Private Sub PreviewChallanToolStripMenuItem_Click(sender As Object,
@@ -374,7 +374,7 @@ Partial Public Class frm140_NonSalaryTDS
         ' stopped above.
         If LicenseType = License_Type.LIC_VERSION Then
             Select Case LicenseProduct
-                Case License_Product.TDSWPF, License_Product.TDSWOPF
+                Case License_Product.ETDS_STANDARD, License_Product.ETDS_PROFESSIONAL
                     MsgBox("FVU Generation From Computation is available only in e-TDS Corporate License.", MsgBoxStyle.Information)
                     Exit Sub
             End Select

@@ -13,27 +13,27 @@ Partial Public Class frm140_NonSalaryTDS
                     ' Left 4 of lblFY is the starting year and Right 4 is the ending year. The
                     ' literals are day-first, so CDate gives these bounds only under a
                     ' day/month/year date setting.
-                    If CDate(mskPeriodTo.Text) < CDate("01/04/" & Left(lblFY.Text, 4)) Or CDate(mskPeriodTo.Text) > CDate("31/03/" & Right(lblFY.Text, 4)) Then
+                    If CDate(mskPeriodTo.Text) < CDate("01/04/" & Strings.Left(lblFY.Text, 4)) Or CDate(mskPeriodTo.Text) > CDate("31/03/" & Strings.Right(lblFY.Text, 4)) Then
                         MsgBox("Date Given in From Date does not belongs to the Quarter Selected. Input Proper Date for Correct Result")
                         mskPeriodTo.Focus()
                     End If
                 Case 1
-                    If CDate(mskPeriodTo.Text) < CDate("01/04/" & Left(lblFY.Text, 4)) Or CDate(mskPeriodTo.Text) > CDate("30/06/" & Left(lblFY.Text, 4)) Then
+                    If CDate(mskPeriodTo.Text) < CDate("01/04/" & Strings.Left(lblFY.Text, 4)) Or CDate(mskPeriodTo.Text) > CDate("30/06/" & Strings.Left(lblFY.Text, 4)) Then
                         MsgBox("Date Given in From Date does not belongs to the Quarter Selected. Input Proper Date for Correct Result")
                         mskPeriodTo.Focus()
                     End If
                 Case 2
-                    If CDate(mskPeriodTo.Text) < CDate("01/07/" & Left(lblFY.Text, 4)) Or CDate(mskPeriodTo.Text) > CDate("30/09/" & Left(lblFY.Text, 4)) Then
+                    If CDate(mskPeriodTo.Text) < CDate("01/07/" & Strings.Left(lblFY.Text, 4)) Or CDate(mskPeriodTo.Text) > CDate("30/09/" & Strings.Left(lblFY.Text, 4)) Then
                         MsgBox("Date Given in From Date does not belongs to the Quarter Selected. Input Proper Date for Correct Result")
                         mskPeriodTo.Focus()
                     End If
                 Case 3
-                    If CDate(mskPeriodTo.Text) < CDate("01/10/" & Left(lblFY.Text, 4)) Or CDate(mskPeriodTo.Text) > CDate("31/12/" & Left(lblFY.Text, 4)) Then
+                    If CDate(mskPeriodTo.Text) < CDate("01/10/" & Strings.Left(lblFY.Text, 4)) Or CDate(mskPeriodTo.Text) > CDate("31/12/" & Strings.Left(lblFY.Text, 4)) Then
                         MsgBox("Date Given in From Date does not belongs to the Quarter Selected. Input Proper Date for Correct Result")
                         mskPeriodTo.Focus()
                     End If
                 Case 4
-                    If CDate(mskPeriodTo.Text) < CDate("01/01/" & Right(lblFY.Text, 4)) Or CDate(mskPeriodTo.Text) > CDate("31/03/" & Right(lblFY.Text, 4)) Then
+                    If CDate(mskPeriodTo.Text) < CDate("01/01/" & Strings.Right(lblFY.Text, 4)) Or CDate(mskPeriodTo.Text) > CDate("31/03/" & Strings.Right(lblFY.Text, 4)) Then
                         MsgBox("Date Given in From Date does not belongs to the Quarter Selected. Input Proper Date for Correct Result")
                         mskPeriodTo.Focus()
                     End If
@@ -125,7 +125,7 @@ Partial Public Class frm140_NonSalaryTDS
         Dim intBytesRead As Integer
         ' For lblFY "2025-2026", this gives a name ending "_140_" plus the quarter text, then
         ' "_202526.pdf". The zip is built only when this PDF exists in str27APath.
-        Dim strReturnPDF26Q As String = frmAssesseeIndex.txtTAN.Text & "_140_" & cboQuarter.Text & "_" & Left(lblFY.Text, 4) & Right(lblFY.Text, 2) & ".pdf"
+        Dim strReturnPDF26Q As String = frmAssesseeIndex.txtTAN.Text & "_140_" & cboQuarter.Text & "_" & Strings.Left(lblFY.Text, 4) & Strings.Right(lblFY.Text, 2) & ".pdf"
 
         If Dir(str27APath & strReturnPDF26Q, vbDirectory) <> "" Then
 
@@ -253,7 +253,7 @@ Partial Public Class frm140_NonSalaryTDS
             e.Submit()
         Next
 
-        dtStartDate = CDate("01/04/" & Left(lblFY.Text, 4))
+        dtStartDate = CDate("01/04/" & Strings.Left(lblFY.Text, 4))
         dtEndDate = CDate(Date.Today)
         intCntr = 1
         ' Column 14 holds the challan date. For a Revised return, only rows with something in
@@ -293,12 +293,12 @@ Partial Public Class frm140_NonSalaryTDS
 
         ' Both strings are dd/MM/yyyy, so Left 2 gives the day, Mid from 4 for 2 gives the
         ' two-digit month, and Right 4 gives the year.
-        drv.PerformsendKeysByName("TAN_FROM_DT_DD", Left(strStartDate, 2))
-        drv.PerformsendKeysByName("TAN_FROM_DT_YY", Right(strStartDate, 4))
+        drv.PerformsendKeysByName("TAN_FROM_DT_DD", Strings.Left(strStartDate, 2))
+        drv.PerformsendKeysByName("TAN_FROM_DT_YY", Strings.Right(strStartDate, 4))
         drv.PerformDropdownselectByValueByName("TAN_FROM_DT_MM", Mid(strStartDate, 4, 2))
 
-        drv.PerformsendKeysByName("TAN_TO_DT_DD", Left(strEndDate, 2))
-        drv.PerformsendKeysByName("TAN_TO_DT_YY", Right(strEndDate, 4))
+        drv.PerformsendKeysByName("TAN_TO_DT_DD", Strings.Left(strEndDate, 2))
+        drv.PerformsendKeysByName("TAN_TO_DT_YY", Strings.Right(strEndDate, 4))
         drv.PerformDropdownselectByValueByName("TAN_TO_DT_MM", Mid(strEndDate, 4, 2))
 
         drv.PerformButtonClickByName("TAN_TO_DT_YY")
@@ -360,7 +360,7 @@ err_Handler:
         For Each e In el
             ' The assessment year follows the financial year, for example "2025-2026" gives
             ' "2026-27".
-            drv.PerformDropdownUsingWebElement(e, Right(lblFY.Text, 4) & "-" & Val(Right(lblFY.Text, 2) + 1), "Text")
+            drv.PerformDropdownUsingWebElement(e, Strings.Right(lblFY.Text, 4) & "-" & Val(Strings.Right(lblFY.Text, 2) + 1), "Text")
         Next
 
         drv.PerformsendKeysByName("TAN", frmAssesseeIndex.txtTAN.Text)
@@ -390,7 +390,7 @@ err_Handler:
                              }
         Dim objITD As New clsITD
         ' The deductor's TAN and its e-filing password are both taken from the assessee index.
-        objITD.loginITD("281", frmAssesseeIndex.txtTAN.Text, frmAssesseeIndex.txtDeductorEfilingOtherFormPassword.Text, Right(lblFY.Text, 4) & "-" & Val(Right(lblFY.Text, 2)), strParam)
+        objITD.loginITD("281", frmAssesseeIndex.txtTAN.Text, frmAssesseeIndex.txtDeductorEfilingOtherFormPassword.Text, Strings.Right(lblFY.Text, 4) & "-" & Val(Strings.Right(lblFY.Text, 2)), strParam)
     End Sub
 
 End Class

@@ -35,7 +35,7 @@ Partial Public Class frm140_NonSalaryTDS
         Try
 
             ' When the tool flag is not 1, this method does nothing.
-            If GalreRen_TDS.GalreRenToolEnabled = 1 Then
+            If GalreRen_TDS.TaxProToolEnabled = 1 Then
                 Dim objRespWithRefID As New TxnRespWithReferenceID
                 objRespWithRefID = Await GalreRen_TDS.GetTPToken(frmAssesseeIndex.txtTAN.Text, frmAssesseeIndex.txtDeductorEfilingOtherFormPassword.Text, lnAssesseeNo)
                 ITAToken = objRespWithRefID.AT

@@ -8,7 +8,7 @@ Partial Public Class frm143_NonSalaryTCS
     Inherits System.Windows.Forms.Form
 
     Private Sub EPaymentToolStripMenuItem_Click(sender As Object, e As EventArgs)
-        EPayment()
+        EPaymentToIncomeTaxPortalToolStripMenuItem_Click(sender, e)
     End Sub
 
     Private Sub PreviewChallanToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PreviewChallanToolStripMenuItem.Click
@@ -235,7 +235,7 @@ Partial Public Class frm143_NonSalaryTCS
     Private Sub btnDownloadChallan_Click(sender As Object, e As EventArgs) Handles btnDownloadChallan.Click
         ' With the tool enabled, TAN and password are both required, and the browser choice is
         ' never consulted.
-        If GalreRenToolEnabled = 1 Then
+        If TaxProToolEnabled = 1 Then
             If (frmAssesseeIndex.txtTAN.Text.Trim = "") Or (frmAssesseeIndex.txtDeductorEfilingOtherFormPassword.Text.Trim = "") Then
                 ShowErrorMessage("Please check TAN no.and efiling password in login details.")
                 Exit Sub
@@ -397,11 +397,11 @@ ErrorHandler:
             MsgBox("Your License Version Expired. Contact Westbrook Softworks Co.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        ' A full licence must be Corporate or OTHER_SW. Other licence types skip this product
+        ' A full licence must be Corporate. Other licence types skip this product
         ' check.
         If LicenseType = GalreRen_TDS.License_Type.LIC_VERSION Then
             Select Case LicenseProduct
-                Case License_Product.GalreRen_e_TDS_Corporate, License_Product.GalreRen_e_TDS_OTHER_SW
+                Case License_Product.ETDS_CORPORATE
                     ' corporate 
                 Case Else
                     MsgBox("FVU Generation From Computation is available only in e-TDS Corporate License.", MsgBoxStyle.Information)

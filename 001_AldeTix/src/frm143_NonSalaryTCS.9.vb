@@ -201,10 +201,10 @@ Partial Public Class frm143_NonSalaryTCS
                             If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                 Else
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' "
                                 End If
 
                             Else
@@ -212,10 +212,10 @@ Partial Public Class frm143_NonSalaryTCS
 
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & "  "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & "  "
                                 Else
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "'   "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "'   "
                                 End If
 
                             End If
@@ -224,18 +224,18 @@ Partial Public Class frm143_NonSalaryTCS
                             If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                 Else
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' "
                                 End If
                             Else
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
                                 Else
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  "
                                 End If
                             End If
                         Case "Blank"
@@ -243,18 +243,18 @@ Partial Public Class frm143_NonSalaryTCS
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     If GalreRen_TDS.blnIsMySql = False Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')=''  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')=''  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')=''  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')=''  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     End If
                                 Else
                                     If GalreRen_TDS.blnIsMySql = False Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' "
                                     End If
 
                                 End If
@@ -262,18 +262,18 @@ Partial Public Class frm143_NonSalaryTCS
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     If GalreRen_TDS.blnIsMySql = False Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     End If
                                 Else
                                     If GalreRen_TDS.blnIsMySql = False Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
                                     End If
                                 End If
                             End If
@@ -285,36 +285,36 @@ Partial Public Class frm143_NonSalaryTCS
                             If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                 Else
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' "
                                 End If
                             Else
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                 Else
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "'  "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "'  "
                                 End If
                             End If
                         Case "Y", "N"
                             If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                 Else
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' "
                                 End If
                             Else
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & "  "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & "  "
                                 Else
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  "
                                 End If
                             End If
                         Case "Blank"
@@ -322,36 +322,36 @@ Partial Public Class frm143_NonSalaryTCS
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     If GalreRen_TDS.blnIsMySql = False Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                     End If
                                 Else
                                     If GalreRen_TDS.blnIsMySql = False Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' "
                                     End If
                                 End If
                             Else
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     If GalreRen_TDS.blnIsMySql = False Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     End If
                                 Else
                                     If GalreRen_TDS.blnIsMySql = False Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
                                     End If
                                 End If
                             End If
@@ -762,18 +762,18 @@ Partial Public Class frm143_NonSalaryTCS
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' "
                                         End If
                                     End If
                                 Else
@@ -782,18 +782,18 @@ Partial Public Class frm143_NonSalaryTCS
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & "  "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & "  "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & "  "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & "  "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "'   "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "'   "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "'   "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "'   "
                                         End If
                                     End If
 
@@ -803,36 +803,36 @@ Partial Public Class frm143_NonSalaryTCS
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' "
                                         End If
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "' "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "' "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "' "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "' "
                                         End If
                                     End If
                                 End If
@@ -841,36 +841,36 @@ Partial Public Class frm143_NonSalaryTCS
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' "
                                         End If
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And IfNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IfNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' "
+                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' "
+                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' "
                                         End If
                                     End If
                                 End If
@@ -881,36 +881,36 @@ Partial Public Class frm143_NonSalaryTCS
                                 If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' "
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "'  "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "'  "
                                     End If
                                 End If
                             Case "Y", "N"
                                 If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' "
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "' ANd DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & "  "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "' ANd DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & "  "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  "
                                     End If
                                 End If
                             Case "Blank"
@@ -918,36 +918,36 @@ Partial Public Class frm143_NonSalaryTCS
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' "
+                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' "
                                         End If
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
+                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
                                         End If
                                     End If
                                 End If
@@ -961,36 +961,36 @@ Partial Public Class frm143_NonSalaryTCS
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' "
                                         End If
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "'   And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "'   And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "'   And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "'   And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "'   "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "'   "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "'   "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "'   "
                                         End If
                                     End If
                                 End If
@@ -999,36 +999,36 @@ Partial Public Class frm143_NonSalaryTCS
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' "
                                         End If
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & "  "
+                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & "  "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & "  "
+                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & "  "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'   "
+                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'   "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'   "
+                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'   "
                                         End If
                                     End If
                                 End If
@@ -1037,36 +1037,36 @@ Partial Public Class frm143_NonSalaryTCS
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And iFnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And iFnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' "
+                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' "
+                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' "
                                         End If
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' "
+                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' "
+                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' "
                                         End If
                                     End If
                                 End If
@@ -1077,37 +1077,37 @@ Partial Public Class frm143_NonSalaryTCS
                                 If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' "
+                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' "
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "' And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "' And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "' "
+                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "' "
                                     End If
                                 End If
                             Case "Y", "N"
                                 If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' "
+                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' "
                                     End If
 
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  "
                                     End If
                                 End If
                             Case "Blank"
@@ -1116,36 +1116,36 @@ Partial Public Class frm143_NonSalaryTCS
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' "
+                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' "
+                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' "
                                         End If
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'   And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'   And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'   And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'   And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'   "
+                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'   "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'   "
+                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'   "
                                         End If
                                     End If
                                 End If

@@ -4,7 +4,7 @@ Partial Public Class frm144_NonSalaryNonResidence
 #Region " EVENTS "
 
     Private Sub EPaymentToolStripMenuItem_Click(sender As Object, e As EventArgs)
-        EPayment()
+        EPaymentToIncomeTaxPortalToolStripMenuItem_Click(sender, e)
     End Sub
 #Region "Report Preview"
 
@@ -214,7 +214,7 @@ Partial Public Class frm144_NonSalaryNonResidence
 
         ' When this flag is 1, the download needs both the TAN and the e-filing password.
         ' Otherwise the user must pick a portal from cbobrowser.
-        If GalreRenToolEnabled = 1 Then
+        If TaxProToolEnabled = 1 Then
             If frmAssesseeIndex.txtTAN.Text.Trim = "" Or frmAssesseeIndex.txtDeductorEfilingOtherFormPassword.Text.Trim = "" Then
                 ShowErrorMessage("Please check TAN no.and efiling password in login details.")
             Else
@@ -290,7 +290,7 @@ Partial Public Class frm144_NonSalaryNonResidence
             strMode = sprChallan_Sheet1.Cells(i, 2).Text
             If Strings.Left(strBSRCode, 1) = "C" Then
                 If (cboReturnType.Text = "Original") Then
-                    blnGetMatch = CheckChallan(frmAssesseeIndex.txtTAN.Text, tblCIN, strContNo, strDepDate, strDepBank, dblBSRCIN)
+                    blnGetMatch = PAN.CheckChallan(frmAssesseeIndex.txtTAN.Text, tblCIN, strContNo, strDepDate, strDepBank, dblBSRCIN)
                     If blnGetMatch Then
                         sprChallan_Sheet1.Rows(i).BackColor = lblMatch.BackColor
                         sprChallan_Sheet1.Cells(i, 0).Text = "M"
@@ -301,7 +301,7 @@ Partial Public Class frm144_NonSalaryNonResidence
                     End If
                 Else
                     If Trim(UCase(strMode)) = "ADD" Or Trim(UCase(strMode)) = "UPDATE" Then
-                        blnGetMatch = CheckChallan(frmAssesseeIndex.txtTAN.Text, tblCIN, strContNo, strDepDate, strDepBank, dblBSRCIN)
+                        blnGetMatch = PAN.CheckChallan(frmAssesseeIndex.txtTAN.Text, tblCIN, strContNo, strDepDate, strDepBank, dblBSRCIN)
                         ' The unmatch colour is set before the check and is always replaced by one
                         ' of the branches below.
                         sprChallan_Sheet1.Rows(i).BackColor = lblUnmatch.BackColor
@@ -344,7 +344,7 @@ Partial Public Class frm144_NonSalaryNonResidence
         If LicenseType = License_Type.LIC_VERSION Then
 
             Select Case LicenseProduct
-                Case License_Product.TDS_NONCORPORATEv3_2021, License_Product.TDS_NONCORPORATEv4_2021
+                Case License_Product.ETDS_STANDARD, License_Product.ETDS_PROFESSIONAL
                     MsgBox("FVU Generation From Computation is available only in e-TDS Corporate License.", MsgBoxStyle.Information)
                     Exit Sub
             End Select

@@ -64,7 +64,7 @@ Partial Public Class frmAnnualSalaryComputationFY1819New
             NewRow("ReturnType") = lblReturnType.Text
             NewRow("EmployeeName") = ReplaceSpecialCharacter(sprEntry_Sheet1.Cells(0, 1).Text)
             ' Only the first character of the category text is stored.
-            NewRow("Category") = Left(sprEntry_Sheet1.Cells(1, 1).Text, 1)
+            NewRow("Category") = Strings.Left(sprEntry_Sheet1.Cells(1, 1).Text, 1)
 
             ' Section94P is filled only when the category text contains 194P. Otherwise it is set
             ' to an empty string, so an update also clears a value saved earlier.

@@ -21,7 +21,7 @@ Partial Public Class frmAnnualSalaryComputationFY1819New
 
         MstrPanStatus = sprEntry_Sheet1.Cells(2, 1).Text
         ' Only the first letter of the status is kept; later checks compare it with "O" and "S".
-        MstrResidentialStatus = Left(sprEntry_Sheet1.Cells(1, 1).Text, 1)
+        MstrResidentialStatus = Strings.Left(sprEntry_Sheet1.Cells(1, 1).Text, 1)
 
 
         'By Default New Tax Regime - Post Budget 2023

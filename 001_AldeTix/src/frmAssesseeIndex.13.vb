@@ -206,7 +206,6 @@ L1:
                             .cboReturnType.Text = strReturnFormType
                             ' SelectedIndex = 0 throws ArgumentOutOfRangeException if the PAN list
                             ' is empty.
-                            .cboPANList.SelectedIndex = 0
                             .blnDirectLoad = False
                             Call .LoadFormData()
                             .BringToFront()
@@ -225,43 +224,18 @@ L1:
                             .blnDirectLoad = True
                             .cboQuarter.Text = StrQuater
                             .cboReturnType.Text = strReturnFormType
-                            .cboPANList.SelectedIndex = 0
                             .blnDirectLoad = False
                             Call .LoadFormData()
                             .BringToFront()
                             ' Restrictions are applied after the form is shown and its data
                             ' loaded. Any new editing button on that form needs a line here to
                             ' stay disabled for read-only users.
-                            .btnAutoCalculateTax.Enabled = False
-                            .btnCalculateInterest.Enabled = False
-                            .btnCalculateInterest2.Enabled = False
-                            .btnCopyAddress.Enabled = False
-                            .btnDeducteeMaster.Enabled = False
-                            .btnDownloadChallanIE.Enabled = False
-                            .btnDownloadConsolidateFile.Enabled = False
-                            .btnETDS.Enabled = False
-                            .btnExportInterest.Enabled = False
-                            .btnExportSal.Enabled = False
-                            .btnFillFromChallan.Enabled = False
-                            .btnFillFromMaster.Enabled = False
-                            .btnForm27A.Enabled = False
-                            .btnImportSal.Enabled = False
                             .btnImportTextFile.Enabled = False
-                            .btnPreviewPrintInterest.Enabled = False
-                            .btnPreviewSalary.Enabled = False
-                            .btnRemoveSalSplChar.Enabled = False
-                            .btnTDSRemoveSplChar.Enabled = False
-                            .btnValidateData.Enabled = False
                             .btnVerifyChallan.Enabled = False
-                            .btnVerifyPAN.Enabled = False
                             ' Read-only sheets block cell edits. Removing the context menus below
                             ' also removes the right-click actions.
                             .sprChallan_Sheet1.OperationMode = FarPoint.Win.Spread.OperationMode.ReadOnly
-                            .sprTDS_Sheet1.OperationMode = FarPoint.Win.Spread.OperationMode.ReadOnly
-                            .sprSalary_Sheet1.OperationMode = FarPoint.Win.Spread.OperationMode.ReadOnly
                             .sprChallan.ContextMenu = Nothing
-                            .sprTDS.ContextMenu = Nothing
-                            .sprSalary.ContextMenu = Nothing
                         End With
 
                     Case Else
@@ -274,7 +248,6 @@ L1:
                             .blnDirectLoad = True
                             .cboQuarter.Text = StrQuater
                             .cboReturnType.Text = strReturnFormType
-                            .cboPANList.SelectedIndex = 0
                             .blnDirectLoad = False
                             Call .LoadFormData()
                             .BringToFront()
@@ -290,7 +263,6 @@ L1:
                     .blnDirectLoad = True
                     .cboQuarter.Text = StrQuater
                     .cboReturnType.Text = strReturnFormType
-                    .cboPANList.SelectedIndex = 0
                     .blnDirectLoad = False
                     Call .LoadFormData()
                     .BringToFront()

@@ -75,32 +75,14 @@ Partial Public Class frmAssesseeIndex
                     .BringToFront()
                     ' Controls are disabled only after LoadFormData and BringToFront, so the form
                     ' is already loaded and shown when its editing actions are switched off.
-                    .btnCalculateInterest.Enabled = False
-                    .btnCalculateInterest2.Enabled = False
-                    .btnCopyAddress.Enabled = False
-                    .btnDeducteeMaster.Enabled = False
-                    .btnDownloadChallanIE.Enabled = False
-                    .btnDownloadConsolidateFile.Enabled = False
-                    .btnETDS.Enabled = False
-                    .btnExportInterest.Enabled = False
-                    .btnFillFromChallan.Enabled = False
-                    .btnFillFromMaster.Enabled = False
-                    .btnForm27A.Enabled = False
                     .btnImportTextFile.Enabled = False
-                    .btnOpenError.Enabled = False
-                    .btnPreviewPrintInterest.Enabled = False
-                    .btnRefreshTotal.Enabled = False
                     .btnSave.Enabled = False
-                    .btnValidateData.Enabled = False
                     .btnVerifyChallan.Enabled = False
-                    .btnVerifyPAN.Enabled = False
                     .sprChallan_Sheet1.OperationMode = FarPoint.Win.Spread.OperationMode.ReadOnly
-                    .sprTDS_Sheet1.OperationMode = FarPoint.Win.Spread.OperationMode.ReadOnly
                     ' From here to the end of the procedure, an error while removing the context
                     ' menus is ignored and the form stays open.
                     On Error Resume Next
                     .sprChallan.ContextMenu = Nothing
-                    .sprTDS.ContextMenu = Nothing
                 End With
             Else
                 Dim frm As New frmForm140_26Q
@@ -258,31 +240,13 @@ Partial Public Class frmAssesseeIndex
                     ' The 27Q form disables btnDownloadChallan where 26Q disables
                     ' btnDownloadChallanIE, and it also has btnTDSRemoveSplChar; keep each list in
                     ' step with its own form's buttons.
-                    .btnCalculateInterest.Enabled = False
-                    .btnCalculateInterest2.Enabled = False
-                    .btnCopyAddress.Enabled = False
-                    .btnDeducteeMaster.Enabled = False
                     .btnDownloadChallan.Enabled = False
-                    .btnDownloadConsolidateFile.Enabled = False
-                    .btnETDS.Enabled = False
-                    .btnExportInterest.Enabled = False
-                    .btnFillFromChallan.Enabled = False
-                    .btnFillFromMaster.Enabled = False
-                    .btnForm27A.Enabled = False
                     .btnImportTextFile.Enabled = False
-                    .btnOpenError.Enabled = False
-                    .btnPreviewPrintInterest.Enabled = False
-                    .btnRefreshTotal.Enabled = False
                     .btnSave.Enabled = False
-                    .btnTDSRemoveSplChar.Enabled = False
-                    .btnValidateData.Enabled = False
                     .btnVerifyChallan.Enabled = False
-                    .btnVerifyPAN.Enabled = False
                     .sprChallan_Sheet1.OperationMode = FarPoint.Win.Spread.OperationMode.ReadOnly
-                    .sprTDS_Sheet1.OperationMode = FarPoint.Win.Spread.OperationMode.ReadOnly
                     On Error Resume Next
                     .sprChallan.ContextMenu = Nothing
-                    .sprTDS.ContextMenu = Nothing
                 End With
             Else
                 Dim frm As New frmForm144_27Q

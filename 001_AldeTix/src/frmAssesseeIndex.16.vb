@@ -665,31 +665,14 @@ Partial Public Class frmAssesseeIndex
 
                     ' Controls are disabled only after Show and LoadFormData, so the form is fully
                     ' loaded before its editing actions are turned off.
-                    frm.btnCalculateInterest.Enabled = False
-                    frm.btnCalculateInterest2.Enabled = False
-                    frm.btnCopyAddress.Enabled = False
-                    frm.btnDeducteeMaster.Enabled = False
                     frm.btnDownloadChallan.Enabled = False
-                    frm.btnDownloadConsolidateFile.Enabled = False
-                    frm.btnETDS.Enabled = False
-                    frm.btnExportInterest.Enabled = False
-                    frm.btnFillFromChallan.Enabled = False
-                    frm.btnFillFromMaster.Enabled = False
-                    frm.btnForm27A.Enabled = False
                     frm.btnImportTextFile.Enabled = False
-                    frm.btnOpenError.Enabled = False
-                    frm.btnPreviewPrintInterest.Enabled = False
-                    frm.btnRefreshTotal.Enabled = False
                     frm.btnSave.Enabled = False
-                    frm.btnTDSRemoveSplChar.Enabled = False
-                    frm.btnValidateData.Enabled = False
                     frm.btnVerifyChallan.Enabled = False
-                    frm.btnVerifyPAN.Enabled = False
 
                     ' Read-only operation mode on both sheets stops cell editing while the data
                     ' stays visible.
                     frm.sprChallan_Sheet1.OperationMode = FarPoint.Win.Spread.OperationMode.ReadOnly
-                    frm.sprTDS_Sheet1.OperationMode = FarPoint.Win.Spread.OperationMode.ReadOnly
 
                     'Disabled Context Menu
                     On Error Resume Next
@@ -697,7 +680,6 @@ Partial Public Class frmAssesseeIndex
                     ' clearing either context menu is ignored. Only these two lines follow it in
                     ' this branch.
                     frm.sprChallan.ContextMenu = Nothing
-                    frm.sprTDS.ContextMenu = Nothing
                 Else
                     ' Any permission value other than Yes, No, blank or Read Only still opens the
                     ' form for editing.

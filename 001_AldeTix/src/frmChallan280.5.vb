@@ -310,7 +310,7 @@ Partial Public Class frmChallan280
             If LicenseType = License_Type.LIC_VERSION Then
                 Select Case LicenseProduct
                     Case License_Product.ETDS_STANDARD
-                        MsgBox("Your License Product is " & SetProductName(ETDS_STANDARD) & ". Preview / Print available in " & SetProductName(ETDS_PROFESSIONAL) & " and " & SetProductName(ETDS_CORPORATE) & " Version", MsgBoxStyle.Information)
+                        MsgBox("Your License Product is " & SetProductName(License_Product.ETDS_STANDARD) & ". Preview / Print available in " & SetProductName(License_Product.ETDS_PROFESSIONAL) & " and " & SetProductName(License_Product.ETDS_CORPORATE) & " Version", MsgBoxStyle.Information)
                         Me.Cursor = Cursors.Default
                         Exit Sub
                 End Select
@@ -327,7 +327,7 @@ Partial Public Class frmChallan280
         ' earlier choice of options therefore never carry over.
         ReportToView = Nothing
         ReportToView = New CrystalDecisions.CrystalReports.Engine.ReportDocument()
-        ReportToView.Load(Application.StartupPath & "\Reports\Challan280.rpt")
+        ReportToView.Load(System.Windows.Forms.Application.StartupPath & "\Reports\Challan280.rpt")
 
         ' Populate280 must run after Load, because it writes into the freshly loaded document.
         Call Populate280()
@@ -367,7 +367,7 @@ Err_btnPreview:
             If LicenseType = License_Type.LIC_VERSION Then
                 Select Case LicenseProduct
                     Case License_Product.ETDS_STANDARD
-                        MsgBox("Your License Product is " & SetProductName(ETDS_STANDARD) & ". Preview / Print available in " & SetProductName(ETDS_PROFESSIONAL) & " and " & SetProductName(ETDS_CORPORATE) & " Version", MsgBoxStyle.Information)
+                        MsgBox("Your License Product is " & SetProductName(License_Product.ETDS_STANDARD) & ". Preview / Print available in " & SetProductName(License_Product.ETDS_PROFESSIONAL) & " and " & SetProductName(License_Product.ETDS_CORPORATE) & " Version", MsgBoxStyle.Information)
                         Me.Cursor = Cursors.Default
                         Exit Sub
                 End Select
@@ -381,7 +381,7 @@ Err_btnPreview:
 
         ReportToView = Nothing
         ReportToView = New CrystalDecisions.CrystalReports.Engine.ReportDocument()
-        ReportToView.Load(Application.StartupPath & "\Reports\Challan280.rpt")
+        ReportToView.Load(System.Windows.Forms.Application.StartupPath & "\Reports\Challan280.rpt")
 
         Call Populate280()
 

@@ -71,7 +71,7 @@ L1:
         dr("MajorHead") = IIf(radCompany.Checked = True, "0020", "0021")
         ' This stores the first four characters of the nature text. btnEPaymentWeb_Click and the
         ' custom list both take the last four characters of their item text instead.
-        dr("NatureOfPayment") = Left(cboNatureOfPayment.Text, 4)
+        dr("NatureOfPayment") = Strings.Left(cboNatureOfPayment.Text, 4)
         dr("IncomeTax") = Val(txtIncomeTax.Text)
         dr("Surcharge") = Val(txtSurcharge.Text)
         dr("Interest") = Val(txtInterest.Text)

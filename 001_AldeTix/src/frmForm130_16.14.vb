@@ -88,8 +88,7 @@ Partial Public Class frmForm130_16
                     img.SetAbsolutePosition(WaterMarkX - StartX, WaterMarkY + StartY)
                     sap.SignatureGraphic = img
                     sap.SignatureGraphic.Alignment = Image.UNDERLYING
-                    sap.SignatureGraphic.ScaleToFitLineWhenOverflow = True
-                    sap.SignatureRenderingMode = PdfSignatureAppearance.RenderingMode.GRAPHIC_AND_DESCRIPTION
+                    sap.Render = PdfSignatureAppearance.SignatureRender.GraphicAndDescription
                 End If
                 sap.Acro6Layers = False
                 'Common w, h, x value,
@@ -163,8 +162,7 @@ Partial Public Class frmForm130_16
                         End If
                         sap.SignatureGraphic = img
                         sap.SignatureGraphic.Alignment = Image.UNDERLYING
-                        sap.SignatureGraphic.ScaleToFitLineWhenOverflow = True
-                        sap.SignatureRenderingMode = PdfSignatureAppearance.RenderingMode.GRAPHIC_AND_DESCRIPTION
+                        sap.Render = PdfSignatureAppearance.SignatureRender.GraphicAndDescription
                     End If
                     sap.Acro6Layers = False
                     Dim pageRect As Rectangle = reader.GetPageSize(1)

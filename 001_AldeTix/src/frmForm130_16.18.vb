@@ -23,7 +23,7 @@ Partial Public Class frmForm130_16
         Dim strSQLPAN As String = Replace(strPAN, "'", "''")
         ' The assessment year key is the first four characters of txtAY.Text. The rows written
         ' below use the same Left(…, 4), so the delete, the select and the stored AY agree.
-        Dim strSQLAY As String = Replace(Left(txtAY.Text, 4), "'", "''")
+        Dim strSQLAY As String = Replace(Strings.Left(txtAY.Text, 4), "'", "''")
         ' From here on the employee name holds its quote-doubled form. It is used only inside SQL
         ' text.
         strEmployeeName = Replace(strEmployeeName, "'", "''")
@@ -145,7 +145,7 @@ Partial Public Class frmForm130_16
                         dRowChallan = dtChallan.NewRow
                         ' AssesseeNo is stored as a number, taken from the label text by Val.
                         dRowChallan("AssesseeNo") = Val(lblAssesseeNo.Text)
-                        dRowChallan("AY") = Left(txtAY.Text, 4)
+                        dRowChallan("AY") = Strings.Left(txtAY.Text, 4)
                         ' A null sum becomes 0. Val keeps only the leading numeric part of the
                         ' value's text.
                         dRowChallan("TaxDeposited") = Val(IIf(IsDBNull(cmdReader("TotalTaxDeposited")), 0, cmdReader("TotalTaxDeposited")))
@@ -178,7 +178,7 @@ Partial Public Class frmForm130_16
                     If IIf(IsDBNull(cmdReaderMysql("DateOfDeposit")), "", cmdReaderMysql("DateOfDeposit")) <> "" Then
                         dRowChallan = dtChallan.NewRow
                         dRowChallan("AssesseeNo") = Val(lblAssesseeNo.Text)
-                        dRowChallan("AY") = Left(txtAY.Text, 4)
+                        dRowChallan("AY") = Strings.Left(txtAY.Text, 4)
                         dRowChallan("TaxDeposited") = Val(IIf(IsDBNull(cmdReaderMysql("TotalTaxDeposited")), 0, cmdReaderMysql("TotalTaxDeposited")))
                         dRowChallan("BankBranchBSRCode") = IIf(IsDBNull(cmdReaderMysql("BSRCode")), "", cmdReaderMysql("BSRCode"))
                         dRowChallan("ChallanSrNo") = IIf(IsDBNull(cmdReaderMysql("ChallanNo")), "", cmdReaderMysql("ChallanNo"))
@@ -272,7 +272,7 @@ Partial Public Class frmForm130_16
                     If IIf(IsDBNull(cmdReader1("DateOfDeposit")), "", cmdReader1("DateOfDeposit")) <> "" Then
                         dRowChallan = dtChallan.NewRow
                         dRowChallan("AssesseeNo") = Val(lblAssesseeNo.Text)
-                        dRowChallan("AY") = Left(txtAY.Text, 4)
+                        dRowChallan("AY") = Strings.Left(txtAY.Text, 4)
                         dRowChallan("TaxDeposited") = Val(IIf(IsDBNull(cmdReader1("TotalTaxDeposited")), 0, cmdReader1("TotalTaxDeposited")))
                         dRowChallan("BankBranchBSRCode") = IIf(IsDBNull(cmdReader1("BSRCode")), "", cmdReader1("BSRCode"))
                         dRowChallan("ChallanSrNo") = IIf(IsDBNull(cmdReader1("ChallanNo")), "", cmdReader1("ChallanNo"))
@@ -294,7 +294,7 @@ Partial Public Class frmForm130_16
                     If IIf(IsDBNull(cmdReaderMysql1("DateOfDeposit")), "", cmdReaderMysql1("DateOfDeposit")) <> "" Then
                         dRowChallan = dtChallan.NewRow
                         dRowChallan("AssesseeNo") = Val(lblAssesseeNo.Text)
-                        dRowChallan("AY") = Left(txtAY.Text, 4)
+                        dRowChallan("AY") = Strings.Left(txtAY.Text, 4)
                         dRowChallan("TaxDeposited") = Val(IIf(IsDBNull(cmdReaderMysql1("TotalTaxDeposited")), 0, cmdReaderMysql1("TotalTaxDeposited")))
                         dRowChallan("BankBranchBSRCode") = IIf(IsDBNull(cmdReaderMysql1("BSRCode")), "", cmdReaderMysql1("BSRCode"))
                         dRowChallan("ChallanSrNo") = IIf(IsDBNull(cmdReaderMysql1("ChallanNo")), "", cmdReaderMysql1("ChallanNo"))
@@ -386,7 +386,7 @@ Partial Public Class frmForm130_16
                     If IIf(IsDBNull(cmdReader2("DateOfDeposit")), "", cmdReader2("DateOfDeposit")) <> "" Then
                         dRowChallan = dtChallan.NewRow
                         dRowChallan("AssesseeNo") = Val(lblAssesseeNo.Text)
-                        dRowChallan("AY") = Left(txtAY.Text, 4)
+                        dRowChallan("AY") = Strings.Left(txtAY.Text, 4)
                         dRowChallan("TaxDeposited") = Val(IIf(IsDBNull(cmdReader2("TotalTaxDeposited")), 0, cmdReader2("TotalTaxDeposited")))
                         dRowChallan("BankBranchBSRCode") = IIf(IsDBNull(cmdReader2("BSRCode")), "", cmdReader2("BSRCode"))
                         dRowChallan("ChallanSrNo") = IIf(IsDBNull(cmdReader2("ChallanNo")), "", cmdReader2("ChallanNo"))
@@ -408,7 +408,7 @@ Partial Public Class frmForm130_16
                     If IIf(IsDBNull(cmdReaderMysql2("DateOfDeposit")), "", cmdReaderMysql2("DateOfDeposit")) <> "" Then
                         dRowChallan = dtChallan.NewRow
                         dRowChallan("AssesseeNo") = Val(lblAssesseeNo.Text)
-                        dRowChallan("AY") = Left(txtAY.Text, 4)
+                        dRowChallan("AY") = Strings.Left(txtAY.Text, 4)
                         dRowChallan("TaxDeposited") = Val(IIf(IsDBNull(cmdReaderMysql2("TotalTaxDeposited")), 0, cmdReaderMysql2("TotalTaxDeposited")))
                         dRowChallan("BankBranchBSRCode") = IIf(IsDBNull(cmdReaderMysql2("BSRCode")), "", cmdReaderMysql2("BSRCode"))
                         dRowChallan("ChallanSrNo") = IIf(IsDBNull(cmdReaderMysql2("ChallanNo")), "", cmdReaderMysql2("ChallanNo"))
@@ -500,7 +500,7 @@ Partial Public Class frmForm130_16
                     If IIf(IsDBNull(cmdReader3("DateOfDeposit")), "", cmdReader3("DateOfDeposit")) <> "" Then
                         dRowChallan = dtChallan.NewRow
                         dRowChallan("AssesseeNo") = Val(lblAssesseeNo.Text)
-                        dRowChallan("AY") = Left(txtAY.Text, 4)
+                        dRowChallan("AY") = Strings.Left(txtAY.Text, 4)
                         dRowChallan("TaxDeposited") = Val(IIf(IsDBNull(cmdReader3("TotalTaxDeposited")), 0, cmdReader3("TotalTaxDeposited")))
                         dRowChallan("BankBranchBSRCode") = IIf(IsDBNull(cmdReader3("BSRCode")), "", cmdReader3("BSRCode"))
                         dRowChallan("ChallanSrNo") = IIf(IsDBNull(cmdReader3("ChallanNo")), "", cmdReader3("ChallanNo"))
@@ -527,7 +527,7 @@ Partial Public Class frmForm130_16
                     If IIf(IsDBNull(cmdReaderMysql3("DateOfDeposit")), "", cmdReaderMysql3("DateOfDeposit")) <> "" Then
                         dRowChallan = dtChallan.NewRow
                         dRowChallan("AssesseeNo") = Val(lblAssesseeNo.Text)
-                        dRowChallan("AY") = Left(txtAY.Text, 4)
+                        dRowChallan("AY") = Strings.Left(txtAY.Text, 4)
                         dRowChallan("TaxDeposited") = Val(IIf(IsDBNull(cmdReaderMysql3("TotalTaxDeposited")), 0, cmdReaderMysql3("TotalTaxDeposited")))
                         dRowChallan("BankBranchBSRCode") = IIf(IsDBNull(cmdReaderMysql3("BSRCode")), "", cmdReaderMysql3("BSRCode"))
                         dRowChallan("ChallanSrNo") = IIf(IsDBNull(cmdReaderMysql3("ChallanNo")), "", cmdReaderMysql3("ChallanNo"))

@@ -35,13 +35,13 @@ Partial Public Class frmForm130_16
         ' first, so running the import again replaces the rows rather than adding duplicates. The
         ' delete runs even if the year's transaction table is missing or the import fails later,
         ' and either case leaves the annexure empty for this certificate.
-        sSql = "Delete From TDS_TRACES_AnnexureI_BIN_Details_16 Where AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & Left(txtAY.Text, 4) & "' And FormType='16New-Corporate' And CertificateNo='" & strCertNoSql & "'"
+        sSql = "Delete From TDS_TRACES_AnnexureI_BIN_Details_16 Where AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & Strings.Left(txtAY.Text, 4) & "' And FormType='16New-Corporate' And CertificateNo='" & strCertNoSql & "'"
         Call RunSql(sSql)
 
         ' This select runs after the delete, so it returns an empty table with the target columns.
         ' The same statement is passed to UpdateDataSet at the end, so it must keep naming the
         ' same table and filter as the delete.
-        Dim sSqlSelect As String = "Select * From TDS_TRACES_AnnexureI_BIN_Details_16 Where AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & Left(txtAY.Text, 4) & "' And FormType='16New-Corporate' And CertificateNo='" & strCertNoSql & "'"
+        Dim sSqlSelect As String = "Select * From TDS_TRACES_AnnexureI_BIN_Details_16 Where AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & Strings.Left(txtAY.Text, 4) & "' And FormType='16New-Corporate' And CertificateNo='" & strCertNoSql & "'"
 
         ' ds is the table that collects new rows for all quarters before the single save.
         ds = GetTable(sSqlSelect)
@@ -171,7 +171,7 @@ Partial Public Class frmForm130_16
                         dr.Item("AssesseeNo") = Val(lblAssesseeNo.Text)
                         ' AY holds only the first four characters of the year box. This matches
                         ' the filter used in the delete and select above.
-                        dr.Item("AY") = Left(txtAY.Text, 4)
+                        dr.Item("AY") = Strings.Left(txtAY.Text, 4)
                         ' A null sum becomes 0. Val turns the database value into a number for
                         ' TaxDeposited.
                         dr.Item("TaxDeposited") = Val(IIf(IsDBNull(sdr.Item("TotalTaxDeposited")), 0, sdr.Item("TotalTaxDeposited")))
@@ -209,7 +209,7 @@ Partial Public Class frmForm130_16
                     If IIf(IsDBNull(mySqlReader.Item("DateOfDeposit")), "", mySqlReader.Item("DateOfDeposit")) <> "" Then
                         dr = ds.NewRow
                         dr.Item("AssesseeNo") = Val(lblAssesseeNo.Text)
-                        dr.Item("AY") = Left(txtAY.Text, 4)
+                        dr.Item("AY") = Strings.Left(txtAY.Text, 4)
                         ' A null sum becomes 0, as in the SQL Server loop.
                         dr.Item("TaxDeposited") = Val(IIf(IsDBNull(mySqlReader.Item("TotalTaxDeposited")), 0, mySqlReader.Item("TotalTaxDeposited")))
                         dr.Item("ReceiptNo0f24G") = IIf(IsDBNull(mySqlReader.Item("BSRCode")), "", mySqlReader.Item("BSRCode"))
@@ -316,7 +316,7 @@ Partial Public Class frmForm130_16
                     If IIf(IsDBNull(sdr.Item("DateOfDeposit")), "", sdr.Item("DateOfDeposit")) <> "" Then
                         dr = ds.NewRow
                         dr.Item("AssesseeNo") = Val(lblAssesseeNo.Text)
-                        dr.Item("AY") = Left(txtAY.Text, 4)
+                        dr.Item("AY") = Strings.Left(txtAY.Text, 4)
                         dr.Item("TaxDeposited") = Val(IIf(IsDBNull(sdr.Item("TotalTaxDeposited")), 0, sdr.Item("TotalTaxDeposited")))
                         dr.Item("ReceiptNo0f24G") = IIf(IsDBNull(sdr.Item("BSRCode")), "", sdr.Item("BSRCode"))
                         dr.Item("DDOSeqNo") = IIf(IsDBNull(sdr.Item("ChallanNo")), "", sdr.Item("ChallanNo"))
@@ -337,7 +337,7 @@ Partial Public Class frmForm130_16
                     If IIf(IsDBNull(mySqlReader.Item("DateOfDeposit")), "", mySqlReader.Item("DateOfDeposit")) <> "" Then
                         dr = ds.NewRow
                         dr.Item("AssesseeNo") = Val(lblAssesseeNo.Text)
-                        dr.Item("AY") = Left(txtAY.Text, 4)
+                        dr.Item("AY") = Strings.Left(txtAY.Text, 4)
                         dr.Item("TaxDeposited") = Val(IIf(IsDBNull(mySqlReader.Item("TotalTaxDeposited")), 0, mySqlReader.Item("TotalTaxDeposited")))
                         dr.Item("ReceiptNo0f24G") = IIf(IsDBNull(mySqlReader.Item("BSRCode")), "", mySqlReader.Item("BSRCode"))
                         dr.Item("DDOSeqNo") = IIf(IsDBNull(mySqlReader.Item("ChallanNo")), "", mySqlReader.Item("ChallanNo"))
@@ -440,7 +440,7 @@ Partial Public Class frmForm130_16
                     If IIf(IsDBNull(sdr.Item("DateOfDeposit")), "", sdr.Item("DateOfDeposit")) <> "" Then
                         dr = ds.NewRow
                         dr.Item("AssesseeNo") = Val(lblAssesseeNo.Text)
-                        dr.Item("AY") = Left(txtAY.Text, 4)
+                        dr.Item("AY") = Strings.Left(txtAY.Text, 4)
                         dr.Item("TaxDeposited") = Val(IIf(IsDBNull(sdr.Item("TotalTaxDeposited")), 0, sdr.Item("TotalTaxDeposited")))
                         dr.Item("ReceiptNo0f24G") = IIf(IsDBNull(sdr.Item("BSRCode")), "", sdr.Item("BSRCode"))
                         dr.Item("DDOSeqNo") = IIf(IsDBNull(sdr.Item("ChallanNo")), "", sdr.Item("ChallanNo"))
@@ -461,7 +461,7 @@ Partial Public Class frmForm130_16
                     If IIf(IsDBNull(mySqlReader.Item("DateOfDeposit")), "", mySqlReader.Item("DateOfDeposit")) <> "" Then
                         dr = ds.NewRow
                         dr.Item("AssesseeNo") = Val(lblAssesseeNo.Text)
-                        dr.Item("AY") = Left(txtAY.Text, 4)
+                        dr.Item("AY") = Strings.Left(txtAY.Text, 4)
                         dr.Item("TaxDeposited") = Val(IIf(IsDBNull(mySqlReader.Item("TotalTaxDeposited")), 0, mySqlReader.Item("TotalTaxDeposited")))
                         dr.Item("ReceiptNo0f24G") = IIf(IsDBNull(mySqlReader.Item("BSRCode")), "", mySqlReader.Item("BSRCode"))
                         dr.Item("DDOSeqNo") = IIf(IsDBNull(mySqlReader.Item("ChallanNo")), "", mySqlReader.Item("ChallanNo"))
@@ -565,7 +565,7 @@ Partial Public Class frmForm130_16
                     If IIf(IsDBNull(sdr.Item("DateOfDeposit")), "", sdr.Item("DateOfDeposit")) <> "" Then
                         dr = ds.NewRow
                         dr.Item("AssesseeNo") = Val(lblAssesseeNo.Text)
-                        dr.Item("AY") = Left(txtAY.Text, 4)
+                        dr.Item("AY") = Strings.Left(txtAY.Text, 4)
                         dr.Item("TaxDeposited") = Val(IIf(IsDBNull(sdr.Item("TotalTaxDeposited")), 0, sdr.Item("TotalTaxDeposited")))
                         dr.Item("ReceiptNo0f24G") = IIf(IsDBNull(sdr.Item("BSRCode")), "", sdr.Item("BSRCode"))
                         dr.Item("DDOSeqNo") = IIf(IsDBNull(sdr.Item("ChallanNo")), "", sdr.Item("ChallanNo"))
@@ -587,7 +587,7 @@ Partial Public Class frmForm130_16
                     If IIf(IsDBNull(mySqlReader.Item("DateOfDeposit")), "", mySqlReader.Item("DateOfDeposit")) <> "" Then
                         dr = ds.NewRow
                         dr.Item("AssesseeNo") = Val(lblAssesseeNo.Text)
-                        dr.Item("AY") = Left(txtAY.Text, 4)
+                        dr.Item("AY") = Strings.Left(txtAY.Text, 4)
                         dr.Item("TaxDeposited") = Val(IIf(IsDBNull(mySqlReader.Item("TotalTaxDeposited")), 0, mySqlReader.Item("TotalTaxDeposited")))
                         dr.Item("ReceiptNo0f24G") = IIf(IsDBNull(mySqlReader.Item("BSRCode")), "", mySqlReader.Item("BSRCode"))
                         dr.Item("DDOSeqNo") = IIf(IsDBNull(mySqlReader.Item("ChallanNo")), "", mySqlReader.Item("ChallanNo"))

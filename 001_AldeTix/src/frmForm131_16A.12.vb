@@ -127,8 +127,7 @@ Partial Public Class frmForm131_16A
                     ' UNDERLYING draws the image behind the description text instead of pushing it
                     ' aside.
                     appearance.SignatureGraphic.Alignment = iTextSharp.text.Image.UNDERLYING
-                    appearance.SignatureGraphic.ScaleToFitLineWhenOverflow = True
-                    appearance.SignatureRenderingMode = PdfSignatureAppearance.RenderingMode.GRAPHIC_AND_DESCRIPTION
+                    appearance.Render = PdfSignatureAppearance.SignatureRender.GraphicAndDescription
 
                 End If
                 appearance.Acro6Layers = False
@@ -231,8 +230,7 @@ Partial Public Class frmForm131_16A
 
                             appearance.SignatureGraphic = img1
                             appearance.SignatureGraphic.Alignment = iTextSharp.text.Image.UNDERLYING
-                            appearance.SignatureGraphic.ScaleToFitLineWhenOverflow = True
-                            appearance.SignatureRenderingMode = PdfSignatureAppearance.RenderingMode.GRAPHIC_AND_DESCRIPTION
+                            appearance.Render = PdfSignatureAppearance.SignatureRender.GraphicAndDescription
 
                         End If
 

@@ -283,8 +283,7 @@ err_Renamed:
                     watermarkImage.SetAbsolutePosition(lswidth - lsLeftMargin, lsheight + lsTopMargin)
                     signatureAppearance.SignatureGraphic = watermarkImage
                     signatureAppearance.SignatureGraphic.Alignment = iTextSharp.text.Image.UNDERLYING
-                    signatureAppearance.SignatureGraphic.ScaleToFitLineWhenOverflow = True
-                    signatureAppearance.SignatureRenderingMode = PdfSignatureAppearance.RenderingMode.GRAPHIC_AND_DESCRIPTION
+                    signatureAppearance.Render = PdfSignatureAppearance.SignatureRender.GraphicAndDescription
                 End If
 
                 signatureAppearance.Acro6Layers = False
@@ -380,8 +379,7 @@ err_Renamed:
 
                         signatureAppearance.SignatureGraphic = watermarkImage
                         signatureAppearance.SignatureGraphic.Alignment = iTextSharp.text.Image.UNDERLYING
-                        signatureAppearance.SignatureGraphic.ScaleToFitLineWhenOverflow = True
-                        signatureAppearance.SignatureRenderingMode = PdfSignatureAppearance.RenderingMode.GRAPHIC_AND_DESCRIPTION
+                        signatureAppearance.Render = PdfSignatureAppearance.SignatureRender.GraphicAndDescription
                     End If
 
                     signatureAppearance.Acro6Layers = False

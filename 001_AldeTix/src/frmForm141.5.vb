@@ -76,7 +76,7 @@ L1:
         im = New FarPoint.Win.Spread.InputMap
         im = sprPaymentDetails.GetInputMap(FarPoint.Win.Spread.InputMapMode.WhenFocused)
         ' Lets F2 start editing the focused cell in the payment grid.
-        im.Put(New FarPoint.Win.Spread.Keystroke(Keys.F2, Keys.None), FarPoint.Win.Spread.SpreadActions.StartEditing)
+        im.Put(New FarPoint.Win.Spread.Keystroke(System.Windows.Forms.Keys.F2, System.Windows.Forms.Keys.None), FarPoint.Win.Spread.SpreadActions.StartEditing)
         tab26QB.Width = MDIParent1.Width - 30
         txtDepositDate.Text = Date.Today.ToString("dd/MM/yyyy")
         Me.BackgroundImage = frmAssesseeIndex.btnImage.BackgroundImage

@@ -376,7 +376,7 @@ Error_Handler:
         End If
 
         If LicenseType = License_Type.LIC_VERSION Then
-            If LicenseProduct = License_Product.TP_ETDS_CORP_LITE Or LicenseProduct = License_Product.TP_ETDS_CORP_PRO Then
+            If LicenseProduct = License_Product.ETDS_STANDARD Or LicenseProduct = License_Product.ETDS_PROFESSIONAL Then
                 MsgBox("AIR File Generation Only Available with License Version of TaxPro e-TDS Corporate. For more details contact Example Softworks Ltd., Springfield. Help Desk -000-0000000")
                 Exit Sub
 

@@ -410,10 +410,10 @@ Public Class frmImportChallanFromCSI
     ''' </summary>
     Function ReadPdfText(pdfPath As String) As String
         Dim sb As New StringBuilder
-        Using pdfReader As New iTextSharp.text.pdf.PdfReader(pdfPath)
+        Using pdfReader As UglyToad.PdfPig.PdfDocument = UglyToad.PdfPig.PdfDocument.Open(pdfPath)
             Dim pages As Integer = pdfReader.NumberOfPages
             For pageNo As Integer = 1 To pages
-                sb.Append(iTextSharp.text.pdf.parser.PdfTextExtractor.GetTextFromPage(pdfReader, pageNo, New iTextSharp.text.pdf.parser.SimpleTextExtractionStrategy))
+                sb.Append(UglyToad.PdfPig.DocumentLayoutAnalysis.TextExtractor.ContentOrderTextExtractor.GetText(pdfReader.GetPage(pageNo)))
             Next
         End Using
         Return sb.ToString()

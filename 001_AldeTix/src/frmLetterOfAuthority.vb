@@ -271,10 +271,10 @@ L1:
 		' The AY is the last four characters of the selected year, then a dash, then that number
 		' plus one. For example, text ending in "2024" gives "2024-2025". This text is the AY key
 		' for save and load.
-		lblAY.Text = Right(frmAssesseeIndex.cboFY.Text, 4) & "-" & CStr(Val(Right(frmAssesseeIndex.cboFY.Text, 4)) + 1)
+		lblAY.Text = Strings.Right(frmAssesseeIndex.cboFY.Text, 4) & "-" & CStr(Val(Strings.Right(frmAssesseeIndex.cboFY.Text, 4)) + 1)
 		
-		txtAY.Text = Right(frmAssesseeIndex.cboFY.Text, 4) & "-" & CStr(Val(Right(frmAssesseeIndex.cboFY.Text, 4)) + 1)
-		mskAY.Text = Right(frmAssesseeIndex.cboFY.Text, 4) & "-" & CStr(Val(Right(frmAssesseeIndex.cboFY.Text, 4)) + 1)
+		txtAY.Text = Strings.Right(frmAssesseeIndex.cboFY.Text, 4) & "-" & CStr(Val(Strings.Right(frmAssesseeIndex.cboFY.Text, 4)) + 1)
+		mskAY.Text = Strings.Right(frmAssesseeIndex.cboFY.Text, 4) & "-" & CStr(Val(Strings.Right(frmAssesseeIndex.cboFY.Text, 4)) + 1)
 		txtName.Text = strAssesseeName
 		txtName1.Text = strAssesseeName
 		txtAssesseeName.Text = strAssesseeName

@@ -29,7 +29,7 @@ Public Class frmUpdateProfile
         ' A failed call or a missing element does not stop the handler; only the failing line is
         ' skipped and the rest still run.
         On Error Resume Next
-        Dim objLicenseFile As New TaxProLicense.GetLicenseFile()
+        Dim objLicenseFile As New GalreRenLicense.GetLicenseFile()
 
         Dim xmlResponse As System.Xml.XmlElement
         Dim strResponse As String
@@ -159,8 +159,8 @@ L2:
             Exit Sub
         End If
         On Error GoTo err
-        Dim objLicenseFile As New TaxProLicense.GetLicenseFile()
-        Dim objProfileInfo As New TaxProLicense.ProfileInfo()
+        Dim objLicenseFile As New GalreRenLicense.GetLicenseFile()
+        Dim objProfileInfo As New GalreRenLicense.ProfileInfo()
         Dim xmlResponse As System.Xml.XmlElement
         Dim strResponse As String
         objProfileInfo.CompanyName = txtCompanyName.Text
