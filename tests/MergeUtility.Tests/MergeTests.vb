@@ -126,6 +126,88 @@ Public Class MergeTests
         Assert.Empty(Directory.GetFiles(signed).Where(Function(f) Not f.EndsWith("A.pdf") AndAlso Not f.EndsWith("B.pdf")))
     End Sub
 
+    <Fact>
+    Public Sub CreateMergedForm16_SecondRunInOneSessionReplacesTheMergedFiles()
+        Dim merged = FillFolders()
+
+        Press("btnCreateMergeForm16")
+        Press("btnCreateMergeForm16")
+
+        Assert.Equal({"Form 16 Merge Successfully", "Form 16 Merge Successfully"}, Ui.Messages)
+        Assert.Equal(4, PageCount(Path.Combine(merged, "AAAPA1111A.pdf")))
+    End Sub
+
+    <Theory>
+    <InlineData("txtPartB", "PartA", "Part-A and Part-B File Path can not be same")>
+    <InlineData("txt12BAPath", "PartB", "Form 12BA Path must be different than Part-A and Part-B File Path")>
+    <InlineData("txt12BBPath", "12BA", "Form 12BB Path must be different than Part-A, Part-B and 12BA File Path")>
+    <InlineData("txtOthFile", "12BA", "Form Other File Path must be different than Part-A, Part-B, 12BB and 12BA File Path")>
+    <InlineData("txtMergeForm16", "", "Please specify the all 3 Path properly")>
+    Public Sub CreateMergedForm16_RefusesMissingOrSharedFolders(box As String, folderName As String, message As String)
+        Dim merged = FillFolders()
+        SetText(box, If(folderName = "", "", Path.Combine(root, folderName)))
+
+        Press("btnCreateMergeForm16")
+
+        Assert.Equal({message}, Ui.Messages)
+        Assert.Empty(Directory.GetFiles(merged))
+    End Sub
+
+    <Fact>
+    Public Sub CreateMergedForm16_SoftwareNamesTakeThePanFromTheEndAndAmbiguousPartsAreNotUsed()
+        Dim a = Folder("SoftA"), b = Folder("SoftB"), merged = Folder("SoftMerged")
+        MakePdf(Path.Combine(a, "Form16_AAAPA1111A.pdf"), 1)
+        MakePdf(Path.Combine(a, "Form16_BBBPB2222B.pdf"), 1)
+        MakePdf(Path.Combine(b, "AAAPA1111A_PartB.pdf"), 2)
+        MakePdf(Path.Combine(b, "BBBPB2222B_PartB_1.pdf"), 1)
+        MakePdf(Path.Combine(b, "BBBPB2222B_PartB_2.pdf"), 1)
+        SetText("txtPartA", a)
+        SetText("txtPartB", b)
+        SetText("txtMergeForm16", merged)
+        Ui.Run(Sub() CType(form.Controls.Find("chkPartASoftware", True)(0), CheckBox).Checked = True)
+
+        Press("btnCreateMergeForm16")
+
+        Assert.Equal({"Form 16 Merge Successfully"}, Ui.Messages)
+        Assert.Equal({Path.Combine(merged, "AAAPA1111A.pdf")}, Directory.GetFiles(merged))
+        Assert.Equal(3, PageCount(Path.Combine(merged, "AAAPA1111A.pdf")))
+    End Sub
+
+    <Fact>
+    Public Sub CreateMergedForm16_StopsWithTheErrorOnAPartANameShorterThanAPan()
+        Dim merged = FillFolders()
+        MakePdf(Path.Combine(root, "PartA", "A1.pdf"), 1)
+
+        Press("btnCreateMergeForm16")
+
+        Assert.Single(Ui.Messages)
+        Assert.DoesNotContain("Form 16 Merge Successfully", Ui.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub DigitallySign_CancelledPickerSignsNothing()
+        Dim merged = FillFolders()
+        Dim signed = Folder("Signed")
+        Dim cert = MakeCertificate("Form16 Cancel Signer")
+        Ui.DialogHandler = Function(f)
+                               f.DialogResult = DialogResult.Cancel
+                               Return True
+                           End Function
+        Install(cert, True)
+        Try
+            SetText("txtSignedPath", signed)
+            Ui.Run(Sub() CType(form.Controls.Find("chkDigitallySign", True)(0), CheckBox).Checked = True)
+
+            Press("btnCreateMergeForm16")
+        Finally
+            Install(cert, False)
+        End Try
+
+        Assert.Equal({"Form 16 Merge Successfully", "Certificate not found"}, Ui.Messages)
+        Assert.Equal(2, Directory.GetFiles(merged).Length)
+        Assert.Empty(Directory.GetFiles(signed))
+    End Sub
+
     ''' <summary>
     ''' Puts the certificate with its private key in the user's personal store, the one the utility
     ''' opens, and trusts it as a root, as Mono keeps them (certmgr -add / -importKey, cert-sync):
