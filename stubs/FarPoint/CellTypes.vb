@@ -345,7 +345,7 @@ Namespace FarPoint.Win.Spread.CellType
         Friend Overrides Function CreateEditor() As Control
             Dim c As New ComboBox With {.DropDownStyle = If(Editable, ComboBoxStyle.DropDown, ComboBoxStyle.DropDownList),
                 .MaxDropDownItems = Math.Max(1, MaxDrop), .FlatStyle = FlatStyle.Flat}
-            If Items IsNot Nothing Then c.Items.AddRange(Items)
+            If Items IsNot Nothing Then c.Items.AddRange(Items.Select(Function(x) CObj(If(x, ""))).ToArray())
             If ListWidth > 0 Then c.DropDownWidth = ListWidth
             If Editable AndAlso MaxLength > 0 Then c.MaxLength = MaxLength
             If Editable Then c.AutoCompleteSource = AutoCompleteSource : c.AutoCompleteMode = AutoCompleteMode
