@@ -66,8 +66,23 @@ Namespace FarPoint.Win.Spread
         Public Property OperationMode As OperationMode = OperationMode.Normal
         Public Property HorizontalGridLine As New GridLine(GridLineType.Flat, Color.LightGray)
         Public Property VerticalGridLine As New GridLine(GridLineType.Flat, Color.LightGray)
+        Private _frozenColumns, _frozenRows As Integer
         Public Property FrozenColumnCount As Integer
+            Get
+                Return _frozenColumns
+            End Get
+            Set(v As Integer)
+                _frozenColumns = Math.Max(0, v) : Repaint()
+            End Set
+        End Property
         Public Property FrozenRowCount As Integer
+            Get
+                Return _frozenRows
+            End Get
+            Set(v As Integer)
+                _frozenRows = Math.Max(0, v) : Repaint()
+            End Set
+        End Property
         Public Property DataAutoSizeColumns As Boolean = True
         Public Property DataAutoCellTypes As Boolean = True
         Public Property DataAutoHeadings As Boolean = True
