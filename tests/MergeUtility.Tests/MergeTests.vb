@@ -4,6 +4,7 @@ Imports Org.BouncyCastle.Asn1.X509
 Imports Org.BouncyCastle.Crypto
 Imports Org.BouncyCastle.Crypto.Generators
 Imports Org.BouncyCastle.Crypto.Operators
+Imports Org.BouncyCastle.Crypto.Parameters
 Imports Org.BouncyCastle.Math
 Imports Org.BouncyCastle.Pkcs
 Imports Org.BouncyCastle.Security
@@ -64,6 +65,16 @@ Public Class MergeTests
         Ui.Run(Sub() CType(form.Controls.Find(name, True)(0), Button).PerformClick())
     End Sub
 
+    <Fact>
+    Public Sub Start_WithTheYearOpensTheMergeForm()
+        Dim run As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "GalreRenForm16MergeUtility.exe") & """ 2025") With {.UseShellExecute = False, .RedirectStandardError = True}
+        Using p = Process.Start(run)
+            Dim stopped = p.WaitForExit(8000)
+            If Not stopped Then p.Kill()
+            Assert.False(stopped, p.StandardError.ReadToEnd())
+        End Using
+    End Sub
+
     ''' <summary>Part-A, Part-B and 12BA folders with two PANs that match and one that does not.</summary>
     Private Function FillFolders() As String
         Dim a = Folder("PartA"), b = Folder("PartB"), ba = Folder("12BA"), merged = Folder("Merged")
@@ -118,12 +129,12 @@ Public Class MergeTests
         For Each pan In {"AAAPA1111A", "BBBPB2222B"}
             Dim r As New PdfReader(Path.Combine(signed, pan & ".pdf"))
             Dim names = r.AcroFields.GetSignatureNames()
-            Assert.Equal(r.NumberOfPages, names.Count)
+            Assert.Equal(Enumerable.Range(1, r.NumberOfPages), names.Select(Function(n) CInt(r.AcroFields.GetFieldPositions(n)(0))).OrderBy(Function(pg) pg))
             Assert.All(names, Sub(n) Assert.True(r.AcroFields.VerifySignature(n).Verify()))
             Assert.True(r.AcroFields.SignatureCoversWholeDocument(names.Last()))
             r.Close()
         Next
-        Assert.Empty(Directory.GetFiles(signed).Where(Function(f) Not f.EndsWith("A.pdf") AndAlso Not f.EndsWith("B.pdf")))
+        Assert.Equal({"AAAPA1111A.pdf", "BBBPB2222B.pdf"}, Directory.GetFiles(signed).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f))
     End Sub
 
     <Fact>
@@ -240,7 +251,13 @@ Public Class MergeTests
     Private Shared Function MakeCertificate(cn As String) As X509Certificate2
         Dim gen As New RsaKeyPairGenerator()
         gen.Init(New KeyGenerationParameters(New SecureRandom(), 2048))
-        Dim keys = gen.GenerateKeyPair()
+        ' Mono's store hands its key to the TLS library as DER that keeps the leading zero bytes of
+        ' fixed-length parameters, which that library refuses: such keys are drawn again.
+        Dim keys As AsymmetricCipherKeyPair, k As RsaPrivateCrtKeyParameters
+        Do
+            keys = gen.GenerateKeyPair()
+            k = CType(keys.Private, RsaPrivateCrtKeyParameters)
+        Loop Until k.Exponent.BitLength > 2040 AndAlso {k.P, k.Q, k.DP, k.DQ, k.QInv}.All(Function(v) v.BitLength > 1016)
         Dim name As New X509Name("CN=" & cn)
         Dim cg As New Org.BouncyCastle.X509.X509V3CertificateGenerator()
         cg.SetSerialNumber(BigInteger.ValueOf(DateTime.Now.Ticks))
