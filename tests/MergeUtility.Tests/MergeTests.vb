@@ -42,13 +42,15 @@ Public Class MergeTests
     ''' <summary>Writes a PDF of the given number of pages, each page saying where it came from.</summary>
     Private Shared Sub MakePdf(file As String, pages As Integer)
         Dim doc As New Document(PageSize.A4)
-        PdfWriter.GetInstance(doc, New FileStream(file, FileMode.Create))
-        doc.Open()
-        For i = 1 To pages
-            If i > 1 Then doc.NewPage()
-            doc.Add(New Paragraph(Path.GetFileName(file) & " page " & i))
-        Next
-        doc.Close()
+        Using out As New FileStream(file, FileMode.Create)
+            PdfWriter.GetInstance(doc, out)
+            doc.Open()
+            For i = 1 To pages
+                If i > 1 Then doc.NewPage()
+                doc.Add(New Paragraph(Path.GetFileName(file) & " page " & i))
+            Next
+            doc.Close()
+        End Using
     End Sub
 
     Private Shared Function PageCount(file As String) As Integer
