@@ -1,7 +1,7 @@
 Partial Public Class frmChallan280
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmChallan280_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub frmChallan280_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         Dim intTop As Short
         Dim intLeft As Short
 

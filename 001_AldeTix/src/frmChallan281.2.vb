@@ -9,7 +9,7 @@ Imports System.Drawing.Printing
 Partial Public Class frmChallan281
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmChallan281_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmChallan281_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Any runtime error below jumps to Errhand, so every step after the failing one is skipped
         ' and the form stays open with whatever loaded so far.
         On Error GoTo Errhand

@@ -65,7 +65,7 @@ L1:
         Resume L0
     End Sub
 
-    Private Sub frmForm141_Load(sender As Object, e As EventArgs)
+    Private Sub frmForm141_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim intLeft As Short, intTop As Short
         On Error GoTo L1
         Me.MdiParent = MDIParent1
