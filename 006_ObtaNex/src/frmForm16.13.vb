@@ -271,9 +271,8 @@ Err_Handler:
                     imgWatermark.SetAbsolutePosition(B - Z, BBB + BB)
                     objA.SignatureGraphic = imgWatermark
                     objA.SignatureGraphic.Alignment = Image.UNDERLYING
-                    objA.SignatureGraphic.ScaleToFitLineWhenOverflow = True
 
-                    objA.SignatureRenderingMode = PdfSignatureAppearance.RenderingMode.GRAPHIC_AND_DESCRIPTION
+                    objA.Render = PdfSignatureAppearance.SignatureRender.GraphicAndDescription
                 End If
 
                 objA.Acro6Layers = False
@@ -353,9 +352,8 @@ Err_Handler:
 
                         objA.SignatureGraphic = imgWatermark
                         objA.SignatureGraphic.Alignment = Image.UNDERLYING
-                        objA.SignatureGraphic.ScaleToFitLineWhenOverflow = True
 
-                        objA.SignatureRenderingMode = PdfSignatureAppearance.RenderingMode.GRAPHIC_AND_DESCRIPTION
+                        objA.Render = PdfSignatureAppearance.SignatureRender.GraphicAndDescription
                     End If
                     objA.Acro6Layers = False
                     myPageSize = objPdfRdr.GetPageSize(1)

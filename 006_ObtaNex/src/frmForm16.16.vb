@@ -23,7 +23,7 @@ Partial Public Class frmForm16
         Dim strEmployeeNameSql As String = SqlText(strEmployeeName)
         Dim strCertNoSql As String = SqlText(strCertNo)
         ' Only the first four characters are stored and matched, so "2025-26" becomes "2025".
-        Dim strAYSql As String = SqlText(Left(txtAY.Text, 4))
+        Dim strAYSql As String = SqlText(Strings.Left(txtAY.Text, 4))
         ' Clearing this certificate's rows first makes each import a full replacement, so running
         ' it twice leaves one set of rows, not two. The delete runs before any quarter is checked.
         ' If no quarter table exists, the certificate ends up with no annexure rows at all.
@@ -145,7 +145,7 @@ Partial Public Class frmForm16
                             oRow = oTable.NewRow
                             ' Val gives 0 for text that is not a number.
                             oRow("AssesseeNo") = Val(lblAssesseeNo.Text)
-                            oRow("AY") = Left(txtAY.Text, 4)
+                            oRow("AY") = Strings.Left(txtAY.Text, 4)
                             ' A null sum becomes 0 rather than failing the insert.
                             oRow("TaxDeposited") = Val(IIf(IsDBNull(oSQLReader("TotalTaxDeposited")), 0, oSQLReader("TotalTaxDeposited")))
                             oRow("BankBranchBSRCode") = IIf(IsDBNull(oSQLReader("BSRCode")), "", oSQLReader("BSRCode"))
@@ -174,7 +174,7 @@ Partial Public Class frmForm16
                         If IIf(IsDBNull(oSQLReader("DateOfDeposit")), "", oSQLReader("DateOfDeposit")) <> "" Then
                             oRow = oTable.NewRow
                             oRow("AssesseeNo") = Val(lblAssesseeNo.Text)
-                            oRow("AY") = Left(txtAY.Text, 4)
+                            oRow("AY") = Strings.Left(txtAY.Text, 4)
                             oRow("TaxDeposited") = Val(IIf(IsDBNull(oSQLReader("TotalTaxDeposited")), 0, oSQLReader("TotalTaxDeposited")))
                             oRow("BankBranchBSRCode") = IIf(IsDBNull(oSQLReader("BSRCode")), "", oSQLReader("BSRCode"))
                             oRow("ChallanSrNo") = IIf(IsDBNull(oSQLReader("ChallanNo")), "", oSQLReader("ChallanNo"))
@@ -271,7 +271,7 @@ Partial Public Class frmForm16
                         If IIf(IsDBNull(oSQLReader("DateOfDeposit")), "", oSQLReader("DateOfDeposit")) <> "" Then
                             oRow = oTable.NewRow
                             oRow("AssesseeNo") = Val(lblAssesseeNo.Text)
-                            oRow("AY") = Left(txtAY.Text, 4)
+                            oRow("AY") = Strings.Left(txtAY.Text, 4)
                             oRow("TaxDeposited") = Val(IIf(IsDBNull(oSQLReader("TotalTaxDeposited")), 0, oSQLReader("TotalTaxDeposited")))
                             oRow("BankBranchBSRCode") = IIf(IsDBNull(oSQLReader("BSRCode")), "", oSQLReader("BSRCode"))
                             oRow("ChallanSrNo") = IIf(IsDBNull(oSQLReader("ChallanNo")), "", oSQLReader("ChallanNo"))
@@ -292,7 +292,7 @@ Partial Public Class frmForm16
                         If IIf(IsDBNull(oSQLReader("DateOfDeposit")), "", oSQLReader("DateOfDeposit")) <> "" Then
                             oRow = oTable.NewRow
                             oRow("AssesseeNo") = Val(lblAssesseeNo.Text)
-                            oRow("AY") = Left(txtAY.Text, 4)
+                            oRow("AY") = Strings.Left(txtAY.Text, 4)
                             oRow("TaxDeposited") = Val(IIf(IsDBNull(oSQLReader("TotalTaxDeposited")), 0, oSQLReader("TotalTaxDeposited")))
                             oRow("BankBranchBSRCode") = IIf(IsDBNull(oSQLReader("BSRCode")), "", oSQLReader("BSRCode"))
                             oRow("ChallanSrNo") = IIf(IsDBNull(oSQLReader("ChallanNo")), "", oSQLReader("ChallanNo"))
@@ -389,7 +389,7 @@ Partial Public Class frmForm16
                         If IIf(IsDBNull(oSQLReader("DateOfDeposit")), "", oSQLReader("DateOfDeposit")) <> "" Then
                             oRow = oTable.NewRow
                             oRow("AssesseeNo") = Val(lblAssesseeNo.Text)
-                            oRow("AY") = Left(txtAY.Text, 4)
+                            oRow("AY") = Strings.Left(txtAY.Text, 4)
                             oRow("TaxDeposited") = Val(IIf(IsDBNull(oSQLReader("TotalTaxDeposited")), 0, oSQLReader("TotalTaxDeposited")))
                             oRow("BankBranchBSRCode") = IIf(IsDBNull(oSQLReader("BSRCode")), "", oSQLReader("BSRCode"))
                             oRow("ChallanSrNo") = IIf(IsDBNull(oSQLReader("ChallanNo")), "", oSQLReader("ChallanNo"))
@@ -410,7 +410,7 @@ Partial Public Class frmForm16
                         If IIf(IsDBNull(oSQLReader("DateOfDeposit")), "", oSQLReader("DateOfDeposit")) <> "" Then
                             oRow = oTable.NewRow
                             oRow("AssesseeNo") = Val(lblAssesseeNo.Text)
-                            oRow("AY") = Left(txtAY.Text, 4)
+                            oRow("AY") = Strings.Left(txtAY.Text, 4)
                             oRow("TaxDeposited") = Val(IIf(IsDBNull(oSQLReader("TotalTaxDeposited")), 0, oSQLReader("TotalTaxDeposited")))
                             oRow("BankBranchBSRCode") = IIf(IsDBNull(oSQLReader("BSRCode")), "", oSQLReader("BSRCode"))
                             oRow("ChallanSrNo") = IIf(IsDBNull(oSQLReader("ChallanNo")), "", oSQLReader("ChallanNo"))
@@ -507,7 +507,7 @@ Partial Public Class frmForm16
                         If IIf(IsDBNull(oSQLReader("DateOfDeposit")), "", oSQLReader("DateOfDeposit")) <> "" Then
                             oRow = oTable.NewRow
                             oRow("AssesseeNo") = Val(lblAssesseeNo.Text)
-                            oRow("AY") = Left(txtAY.Text, 4)
+                            oRow("AY") = Strings.Left(txtAY.Text, 4)
                             oRow("TaxDeposited") = Val(IIf(IsDBNull(oSQLReader("TotalTaxDeposited")), 0, oSQLReader("TotalTaxDeposited")))
                             oRow("BankBranchBSRCode") = IIf(IsDBNull(oSQLReader("BSRCode")), "", oSQLReader("BSRCode"))
                             oRow("ChallanSrNo") = IIf(IsDBNull(oSQLReader("ChallanNo")), "", oSQLReader("ChallanNo"))
@@ -528,7 +528,7 @@ Partial Public Class frmForm16
                         If IIf(IsDBNull(oSQLReader("DateOfDeposit")), "", oSQLReader("DateOfDeposit")) <> "" Then
                             oRow = oTable.NewRow
                             oRow("AssesseeNo") = Val(lblAssesseeNo.Text)
-                            oRow("AY") = Left(txtAY.Text, 4)
+                            oRow("AY") = Strings.Left(txtAY.Text, 4)
                             oRow("TaxDeposited") = Val(IIf(IsDBNull(oSQLReader("TotalTaxDeposited")), 0, oSQLReader("TotalTaxDeposited")))
                             oRow("BankBranchBSRCode") = IIf(IsDBNull(oSQLReader("BSRCode")), "", oSQLReader("BSRCode"))
                             oRow("ChallanSrNo") = IIf(IsDBNull(oSQLReader("ChallanNo")), "", oSQLReader("ChallanNo"))

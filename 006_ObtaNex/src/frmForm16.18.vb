@@ -15,7 +15,7 @@ Partial Public Class frmForm16
         Dim strCertNoSql As String = SqlLiteral(strCertNo)
         ' AY is the first four characters of the form's assessment-year text, e.g. "2025-26" gives
         ' "2025". The delete, the select and the new rows must all use this same cut.
-        Dim strAYSql As String = SqlLiteral(Left(txtAY.Text, 4))
+        Dim strAYSql As String = SqlLiteral(Strings.Left(txtAY.Text, 4))
 
         Dim blnIsRevised As Boolean = False
         Dim strChallanTable As String = ""
@@ -128,7 +128,7 @@ Partial Public Class frmForm16
                             drView = dsView.NewRow
                             ' Val returns 0 when the label does not start with a number.
                             drView.Item("AssesseeNo") = Val(lblAssesseeNo.Text)
-                            drView.Item("AY") = Left(txtAY.Text, 4)
+                            drView.Item("AY") = Strings.Left(txtAY.Text, 4)
                             ' A null sum is stored as 0 rather than leaving the column null.
                             drView.Item("TaxDeposited") = Val(IIf(IsDBNull(drGetChallan.Item("TotalTaxDeposited")) = True, 0, drGetChallan.Item("TotalTaxDeposited")))
                             ' The BSR code is stored in ReceiptNo0f24G and the challan number in
@@ -159,7 +159,7 @@ Partial Public Class frmForm16
                         If IIf(IsDBNull(drGetChallan.Item("DateOfDeposit")) = True, "", drGetChallan.Item("DateOfDeposit")) <> "" Then
                             drView = dsView.NewRow
                             drView.Item("AssesseeNo") = Val(lblAssesseeNo.Text)
-                            drView.Item("AY") = Left(txtAY.Text, 4)
+                            drView.Item("AY") = Strings.Left(txtAY.Text, 4)
                             drView.Item("TaxDeposited") = Val(IIf(IsDBNull(drGetChallan.Item("TotalTaxDeposited")) = True, 0, drGetChallan.Item("TotalTaxDeposited")))
                             drView.Item("ReceiptNo0f24G") = IIf(IsDBNull(drGetChallan.Item("BSRCode")) = True, "", drGetChallan.Item("BSRCode"))
                             drView.Item("DDOSeqNo") = IIf(IsDBNull(drGetChallan.Item("ChallanNo")) = True, "", drGetChallan.Item("ChallanNo"))
@@ -254,7 +254,7 @@ Partial Public Class frmForm16
                         If IIf(IsDBNull(drGetChallan.Item("DateOfDeposit")) = True, "", drGetChallan.Item("DateOfDeposit")) <> "" Then
                             drView = dsView.NewRow
                             drView.Item("AssesseeNo") = Val(lblAssesseeNo.Text)
-                            drView.Item("AY") = Left(txtAY.Text, 4)
+                            drView.Item("AY") = Strings.Left(txtAY.Text, 4)
                             drView.Item("TaxDeposited") = Val(IIf(IsDBNull(drGetChallan.Item("TotalTaxDeposited")) = True, 0, drGetChallan.Item("TotalTaxDeposited")))
                             drView.Item("ReceiptNo0f24G") = IIf(IsDBNull(drGetChallan.Item("BSRCode")) = True, "", drGetChallan.Item("BSRCode"))
                             drView.Item("DDOSeqNo") = IIf(IsDBNull(drGetChallan.Item("ChallanNo")) = True, "", drGetChallan.Item("ChallanNo"))
@@ -277,7 +277,7 @@ Partial Public Class frmForm16
                         If IIf(IsDBNull(drGetChallan.Item("DateOfDeposit")) = True, "", drGetChallan.Item("DateOfDeposit")) <> "" Then
                             drView = dsView.NewRow
                             drView.Item("AssesseeNo") = Val(lblAssesseeNo.Text)
-                            drView.Item("AY") = Left(txtAY.Text, 4)
+                            drView.Item("AY") = Strings.Left(txtAY.Text, 4)
                             drView.Item("TaxDeposited") = Val(IIf(IsDBNull(drGetChallan.Item("TotalTaxDeposited")) = True, 0, drGetChallan.Item("TotalTaxDeposited")))
                             drView.Item("ReceiptNo0f24G") = IIf(IsDBNull(drGetChallan.Item("BSRCode")) = True, "", drGetChallan.Item("BSRCode"))
                             drView.Item("DDOSeqNo") = IIf(IsDBNull(drGetChallan.Item("ChallanNo")) = True, "", drGetChallan.Item("ChallanNo"))
@@ -369,7 +369,7 @@ Partial Public Class frmForm16
                         If IIf(IsDBNull(drGetChallan.Item("DateOfDeposit")) = True, "", drGetChallan.Item("DateOfDeposit")) <> "" Then
                             drView = dsView.NewRow
                             drView.Item("AssesseeNo") = Val(lblAssesseeNo.Text)
-                            drView.Item("AY") = Left(txtAY.Text, 4)
+                            drView.Item("AY") = Strings.Left(txtAY.Text, 4)
                             drView.Item("TaxDeposited") = Val(IIf(IsDBNull(drGetChallan.Item("TotalTaxDeposited")) = True, 0, drGetChallan.Item("TotalTaxDeposited")))
                             drView.Item("ReceiptNo0f24G") = IIf(IsDBNull(drGetChallan.Item("BSRCode")) = True, "", drGetChallan.Item("BSRCode"))
                             drView.Item("DDOSeqNo") = IIf(IsDBNull(drGetChallan.Item("ChallanNo")) = True, "", drGetChallan.Item("ChallanNo"))
@@ -392,7 +392,7 @@ Partial Public Class frmForm16
                         If IIf(IsDBNull(drGetChallan.Item("DateOfDeposit")) = True, "", drGetChallan.Item("DateOfDeposit")) <> "" Then
                             drView = dsView.NewRow
                             drView.Item("AssesseeNo") = Val(lblAssesseeNo.Text)
-                            drView.Item("AY") = Left(txtAY.Text, 4)
+                            drView.Item("AY") = Strings.Left(txtAY.Text, 4)
                             drView.Item("TaxDeposited") = Val(IIf(IsDBNull(drGetChallan.Item("TotalTaxDeposited")) = True, 0, drGetChallan.Item("TotalTaxDeposited")))
                             drView.Item("ReceiptNo0f24G") = IIf(IsDBNull(drGetChallan.Item("BSRCode")) = True, "", drGetChallan.Item("BSRCode"))
                             drView.Item("DDOSeqNo") = IIf(IsDBNull(drGetChallan.Item("ChallanNo")) = True, "", drGetChallan.Item("ChallanNo"))
@@ -480,7 +480,7 @@ Partial Public Class frmForm16
                         If IIf(IsDBNull(drGetChallan.Item("DateOfDeposit")) = True, "", drGetChallan.Item("DateOfDeposit")) <> "" Then
                             drView = dsView.NewRow
                             drView.Item("AssesseeNo") = Val(lblAssesseeNo.Text)
-                            drView.Item("AY") = Left(txtAY.Text, 4)
+                            drView.Item("AY") = Strings.Left(txtAY.Text, 4)
                             drView.Item("TaxDeposited") = Val(IIf(IsDBNull(drGetChallan.Item("TotalTaxDeposited")) = True, 0, drGetChallan.Item("TotalTaxDeposited")))
                             drView.Item("ReceiptNo0f24G") = IIf(IsDBNull(drGetChallan.Item("BSRCode")) = True, "", drGetChallan.Item("BSRCode"))
                             drView.Item("DDOSeqNo") = IIf(IsDBNull(drGetChallan.Item("ChallanNo")) = True, "", drGetChallan.Item("ChallanNo"))
@@ -503,7 +503,7 @@ Partial Public Class frmForm16
                         If IIf(IsDBNull(drGetChallan.Item("DateOfDeposit")) = True, "", drGetChallan.Item("DateOfDeposit")) <> "" Then
                             drView = dsView.NewRow
                             drView.Item("AssesseeNo") = Val(lblAssesseeNo.Text)
-                            drView.Item("AY") = Left(txtAY.Text, 4)
+                            drView.Item("AY") = Strings.Left(txtAY.Text, 4)
                             drView.Item("TaxDeposited") = Val(IIf(IsDBNull(drGetChallan.Item("TotalTaxDeposited")) = True, 0, drGetChallan.Item("TotalTaxDeposited")))
                             drView.Item("ReceiptNo0f24G") = IIf(IsDBNull(drGetChallan.Item("BSRCode")) = True, "", drGetChallan.Item("BSRCode"))
                             drView.Item("DDOSeqNo") = IIf(IsDBNull(drGetChallan.Item("ChallanNo")) = True, "", drGetChallan.Item("ChallanNo"))

@@ -42,7 +42,7 @@ Partial Public Class frmForm16
             End If
         End If
 
-        Dim AYKey As String = MySqlHelper.EscapeString(Left(txtAY.Text, 4))
+        Dim AYKey As String = MySqlHelper.EscapeString(Strings.Left(txtAY.Text, 4))
         Dim CertNoKey As String = MySqlHelper.EscapeString(txtCertificateNo.Text)
 
         SQL = "Delete From TDS_TRACES_Certificate_FileHeader_16 Where AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & AYKey & "' And FormType='" & FORMTYPE & "' "
@@ -55,7 +55,7 @@ Partial Public Class frmForm16
         Dim drFH As DataRow
         drFH = dtFH.NewRow
         drFH("AssesseeNo") = Val(lblAssesseeNo.Text)
-        drFH("AY") = Left(txtAY.Text, 4)
+        drFH("AY") = Strings.Left(txtAY.Text, 4)
         drFH("DeductorName") = txtEmployerName.Text
         drFH("DeductorAddress1") = txtEmployerAddress.Text
         drFH("DeductorAddress2") = ""
@@ -93,7 +93,7 @@ Partial Public Class frmForm16
         Dim drFT As DataRow
         drFT = dtFT.NewRow
         drFT("AssesseeNo") = Val(lblAssesseeNo.Text)
-        drFT("AY") = Left(txtAY.Text, 4)
+        drFT("AY") = Strings.Left(txtAY.Text, 4)
         drFT("FormType") = FORMTYPE
         drFT("UtilityVersion") = Application.ProductVersion
         drFT("AuthorizePerson") = txtPersonResponsibleName.Text
@@ -113,7 +113,7 @@ Partial Public Class frmForm16
         Dim drCI As DataRow
         drCI = dtCI.NewRow
         drCI("AssesseeNo") = Val(lblAssesseeNo.Text)
-        drCI("AY") = Left(txtAY.Text, 4)
+        drCI("AY") = Strings.Left(txtAY.Text, 4)
         drCI("FormType") = FORMTYPE
         If IsDate(mskPeriodFrom.Text).ToString.Trim Then drCI("PeriodFrom") = CDate(mskPeriodFrom.Text).ToString("dd-MMM-yyyy")
         If IsDate(mskPeriodTo.Text) Then drCI("PeriodTo") = CDate(mskPeriodTo.Text).ToString("dd-MMM-yyyy")
@@ -152,7 +152,7 @@ Partial Public Class frmForm16
         If Val(txtAmtPaid1.Text) > 0 Or Val(txtTotalTaxDeducted1.Text) Or Val(txtTotalTaxDeposited1.Text) Then
             drSummary = dtSummary.NewRow
             drSummary("AssesseeNo") = Val(lblAssesseeNo.Text)
-            drSummary("AY") = Left(txtAY.Text, 4)
+            drSummary("AY") = Strings.Left(txtAY.Text, 4)
             drSummary("AmtPaid") = Val(txtAmtPaid1.Text)
             drSummary("TaxAmtDeducted") = Val(txtTotalTaxDeducted1.Text)
             drSummary("TaxAmtDeposited") = Val(txtTotalTaxDeposited1.Text)
@@ -167,7 +167,7 @@ Partial Public Class frmForm16
         If Val(txtAmtPaid2.Text) > 0 Or Val(txtTotalTaxDeducted2.Text) Or Val(txtTotalTaxDeposited2.Text) Then
             drSummary = dtSummary.NewRow
             drSummary("AssesseeNo") = Val(lblAssesseeNo.Text)
-            drSummary("AY") = Left(txtAY.Text, 4)
+            drSummary("AY") = Strings.Left(txtAY.Text, 4)
             drSummary("AmtPaid") = Val(txtAmtPaid2.Text)
             drSummary("TaxAmtDeducted") = Val(txtTotalTaxDeducted2.Text)
             drSummary("TaxAmtDeposited") = Val(txtTotalTaxDeposited2.Text)
@@ -182,7 +182,7 @@ Partial Public Class frmForm16
         If Val(txtAmtPaid3.Text) > 0 Or Val(txtTotalTaxDeducted3.Text) Or Val(txtTotalTaxDeposited3.Text) Then
             drSummary = dtSummary.NewRow
             drSummary("AssesseeNo") = Val(lblAssesseeNo.Text)
-            drSummary("AY") = Left(txtAY.Text, 4)
+            drSummary("AY") = Strings.Left(txtAY.Text, 4)
             drSummary("AmtPaid") = Val(txtAmtPaid3.Text)
             drSummary("TaxAmtDeducted") = Val(txtTotalTaxDeducted3.Text)
             drSummary("TaxAmtDeposited") = Val(txtTotalTaxDeposited3.Text)
@@ -197,7 +197,7 @@ Partial Public Class frmForm16
         If Val(txtAmtPaid4.Text) > 0 Or Val(txtTotalTaxDeducted4.Text) Or Val(txtTotalTaxDeposited4.Text) Then
             drSummary = dtSummary.NewRow
             drSummary("AssesseeNo") = Val(lblAssesseeNo.Text)
-            drSummary("AY") = Left(txtAY.Text, 4)
+            drSummary("AY") = Strings.Left(txtAY.Text, 4)
             drSummary("AmtPaid") = Val(txtAmtPaid4.Text)
             drSummary("TaxAmtDeducted") = Val(txtTotalTaxDeducted4.Text)
             drSummary("TaxAmtDeposited") = Val(txtTotalTaxDeposited4.Text)
@@ -230,7 +230,7 @@ Partial Public Class frmForm16
         For I As Integer = 0 To rowcnt
             drAnnexureI = dtAnnexureI.NewRow
             drAnnexureI("AssesseeNo") = Val(lblAssesseeNo.Text)
-            drAnnexureI("AY") = Left(txtAY.Text, 4)
+            drAnnexureI("AY") = Strings.Left(txtAY.Text, 4)
             drAnnexureI("TaxDeposited") = Val(sprAnnexureI_Sheet1.Cells(I, 0).Value)
             drAnnexureI("ReceiptNo0f24G") = sprAnnexureI_Sheet1.Cells(I, 1).Text
             drAnnexureI("DDOSeqNo") = sprAnnexureI_Sheet1.Cells(I, 2).Text
@@ -261,7 +261,7 @@ Partial Public Class frmForm16
         For I As Integer = 0 To rowcnt
             drAnnexureII = dtAnnexureII.NewRow
             drAnnexureII("AssesseeNo") = Val(lblAssesseeNo.Text)
-            drAnnexureII("AY") = Left(txtAY.Text, 4)
+            drAnnexureII("AY") = Strings.Left(txtAY.Text, 4)
             drAnnexureII("TaxDeposited") = Val(sprAnnexureII_Sheet1.Cells(I, 0).Value)
             drAnnexureII("BankBranchBSRCode") = sprAnnexureII_Sheet1.Cells(I, 1).Text
             drAnnexureII("ChallanSrNo") = sprAnnexureII_Sheet1.Cells(I, 3).Text
@@ -290,7 +290,7 @@ Partial Public Class frmForm16
         drForm16 = dtForm16.NewRow
 
         drForm16("AssesseeNo") = Val(lblAssesseeNo.Text)
-        drForm16("AY") = Left(txtAY.Text, 4)
+        drForm16("AY") = Strings.Left(txtAY.Text, 4)
         drForm16("FormType") = FORMTYPE
         drForm16("CertificateNo") = txtCertificateNo.Text
         drForm16("EmployeePAN") = txtEmployeePAN.Text
@@ -352,7 +352,7 @@ Partial Public Class frmForm16
             Else
                 drDeduction10 = dtDeduction10.NewRow
                 drDeduction10("AssesseeNo") = Val(lblAssesseeNo.Text)
-                drDeduction10("AY") = Left(txtAY.Text, 4)
+                drDeduction10("AY") = Strings.Left(txtAY.Text, 4)
                 drDeduction10("FormType") = FORMTYPE
                 drDeduction10("DeducteePAN") = EmpPAN
                 drDeduction10("CertificateNo") = txtCertificateNo.Text
@@ -382,7 +382,7 @@ Partial Public Class frmForm16
             Else
                 drOtherIncome = dtOtherIncome.NewRow
                 drOtherIncome("AssesseeNo") = Val(lblAssesseeNo.Text)
-                drOtherIncome("AY") = Left(txtAY.Text, 4)
+                drOtherIncome("AY") = Strings.Left(txtAY.Text, 4)
                 drOtherIncome("FormType") = FORMTYPE
                 drOtherIncome("DeducteePAN") = EmpPAN
                 drOtherIncome("CertificateNo") = txtCertificateNo.Text
@@ -411,7 +411,7 @@ Partial Public Class frmForm16
             If Val(sprInvestment_Sheet1.Cells(I, 2).Value) > 0 Then
                 drInvestment = dtInvestment.NewRow
                 drInvestment("AssesseeNo") = Val(lblAssesseeNo.Text)
-                drInvestment("AY") = Left(txtAY.Text, 4)
+                drInvestment("AY") = Strings.Left(txtAY.Text, 4)
                 drInvestment("FormType") = FORMTYPE
                 drInvestment("DeducteePAN") = EmpPAN
                 drInvestment("CertificateNo") = txtCertificateNo.Text
@@ -444,7 +444,7 @@ Partial Public Class frmForm16
             If Val(sprDeduction_Sheet1.Cells(I, 2).Value) > 0 Then
                 drDeduction = dtDeduction.NewRow
                 drDeduction("AssesseeNo") = Val(lblAssesseeNo.Text)
-                drDeduction("AY") = Left(txtAY.Text, 4)
+                drDeduction("AY") = Strings.Left(txtAY.Text, 4)
                 drDeduction("FormType") = FORMTYPE
                 drDeduction("DeducteePAN") = EmpPAN
                 drDeduction("CertificateNo") = txtCertificateNo.Text

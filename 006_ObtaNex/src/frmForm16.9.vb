@@ -697,17 +697,4 @@ L1:
         Resume L0
     End Sub
 
-    ''' <summary>
-    ''' Prepares text for use between single quotes in the SQL built above. MySQL uses
-    ''' MySqlHelper.EscapeString, while SQL Server doubles each quote, so O'Brien becomes O''Brien.
-    ''' Values placed outside quotes, such as table names and numbers, do not go through this
-    ''' function.
-    ''' </summary>
-    Private Function EscapeSqlText(ByVal strValue As String) As String
-        If blnIsMySql Then
-            Return MySql.Data.MySqlClient.MySqlHelper.EscapeString(strValue)
-        End If
-        Return Replace(strValue, "'", "''")
-    End Function
-
 End Class

@@ -300,9 +300,8 @@ errHandler:
                     img.SetAbsolutePosition(leftX - absX, 0 + absY)
                     ph.SignatureGraphic = img
                     ph.SignatureGraphic.Alignment = iTextSharp.text.Image.UNDERLYING
-                    ph.SignatureGraphic.ScaleToFitLineWhenOverflow = True
 
-                    ph.SignatureRenderingMode = PdfSignatureAppearance.RenderingMode.GRAPHIC_AND_DESCRIPTION
+                    ph.Render = PdfSignatureAppearance.SignatureRender.GraphicAndDescription
                 End If
 
                 ph.Acro6Layers = False
@@ -386,9 +385,8 @@ errHandler:
 
                         ph.SignatureGraphic = img
                         ph.SignatureGraphic.Alignment = iTextSharp.text.Image.UNDERLYING
-                        ph.SignatureGraphic.ScaleToFitLineWhenOverflow = True
 
-                        ph.SignatureRenderingMode = PdfSignatureAppearance.RenderingMode.GRAPHIC_AND_DESCRIPTION
+                        ph.Render = PdfSignatureAppearance.SignatureRender.GraphicAndDescription
                     End If
                     ph.Acro6Layers = False
                     Dim rect As iTextSharp.text.Rectangle = reader.GetPageSize(1)

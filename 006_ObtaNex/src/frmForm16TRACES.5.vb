@@ -34,7 +34,7 @@ Partial Public Class frmForm16TRACES
         ' certificate of the same assessee and year therefore shows the same employer. Left(…,4)
         ' keeps the first four characters of txtAY, e.g. "2023-24" gives "2023". Val turns a
         ' non-numeric lblAssesseeNo into 0.
-        strSql = "Select * From TDS_TRACES_Certificate_FileHeader_16 Where AssesseeNo =" & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(Left(Me.txtAY.Text, 4), "'", "''") & "' And FormType='16'"
+        strSql = "Select * From TDS_TRACES_Certificate_FileHeader_16 Where AssesseeNo =" & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(Strings.Left(Me.txtAY.Text, 4), "'", "''") & "' And FormType='16'"
         Dim strAddress As String
         CheckDatabaseConnection()
         If blnIsMySql = False Then
@@ -187,7 +187,7 @@ Partial Public Class frmForm16TRACES
 
         ' The trailer is keyed like the header, by assessee and year only, so it is shared by all
         ' certificates of that assessee and year.
-        strSql = "Select * From TDS_TRACES_Certificate_File_Traler_16 Where AssesseeNo =" & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(Left(Me.txtAY.Text, 4), "'", "''") & "' And FormType='16'"
+        strSql = "Select * From TDS_TRACES_Certificate_File_Traler_16 Where AssesseeNo =" & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(Strings.Left(Me.txtAY.Text, 4), "'", "''") & "' And FormType='16'"
         CheckDatabaseConnection()
         If blnIsMySql = False Then
             Dim rsFooter As SqlClient.SqlDataReader
@@ -206,7 +206,7 @@ Partial Public Class frmForm16TRACES
 
         ' From here on, the queries are also keyed by certificate number. These are the only
         ' per-employee details on the screen.
-        strSql = "Select * From TDS_TRACES_Certificate_Info_16 Where AssesseeNo =" & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(Left(Me.txtAY.Text, 4), "'", "''") & "' And FormType='16' And CertificateNo='" & Replace(txtCertificateNo.Text, "'", "''") & "'"
+        strSql = "Select * From TDS_TRACES_Certificate_Info_16 Where AssesseeNo =" & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(Strings.Left(Me.txtAY.Text, 4), "'", "''") & "' And FormType='16' And CertificateNo='" & Replace(txtCertificateNo.Text, "'", "''") & "'"
         CheckDatabaseConnection()
         If blnIsMySql = False Then
             Dim rsDetail As SqlClient.SqlDataReader
@@ -277,7 +277,7 @@ Partial Public Class frmForm16TRACES
         txtTotalTaxDeposited4.Text = ""
         ' Rows come ordered by Quarter. If a quarter appears twice, the later row overwrites the
         ' earlier one in the same boxes.
-        strSql = "Select * From TDS_TRACES_Form16_Payment_Summary Where AssesseeNo =" & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(Left(Me.txtAY.Text, 4), "'", "''") & "' And FormType='16' And CertificateNo='" & Replace(txtCertificateNo.Text, "'", "''") & "' Order by Quarter"
+        strSql = "Select * From TDS_TRACES_Form16_Payment_Summary Where AssesseeNo =" & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(Strings.Left(Me.txtAY.Text, 4), "'", "''") & "' And FormType='16' And CertificateNo='" & Replace(txtCertificateNo.Text, "'", "''") & "' Order by Quarter"
         CheckDatabaseConnection()
         If blnIsMySql = False Then
             Dim rsTDSSummary As SqlClient.SqlDataReader
@@ -346,11 +346,11 @@ Partial Public Class frmForm16TRACES
             ' sorted by parsing the text with style 103 (dd/mm/yyyy). Any remaining value that
             ' does not parse that way makes SQL Server raise a conversion error for the whole
             ' query.
-            strSql = "Select TaxDeposited, ReceiptNo0f24G,DDOSeqNo,TaxDepositedDate,BookingStatus From TDS_TRACES_AnnexureI_BIN_Details_16 Where AssesseeNo =" & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(Left(Me.txtAY.Text, 4), "'", "''") & "' And FormType='16' And CertificateNo='" & Replace(txtCertificateNo.Text, "'", "''") & "' And isnull(TaxDepositedDate,'')<>''  Order by Convert(smalldatetime,TaxDepositedDate,103)"
+            strSql = "Select TaxDeposited, ReceiptNo0f24G,DDOSeqNo,TaxDepositedDate,BookingStatus From TDS_TRACES_AnnexureI_BIN_Details_16 Where AssesseeNo =" & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(Strings.Left(Me.txtAY.Text, 4), "'", "''") & "' And FormType='16' And CertificateNo='" & Replace(txtCertificateNo.Text, "'", "''") & "' And isnull(TaxDepositedDate,'')<>''  Order by Convert(smalldatetime,TaxDepositedDate,103)"
         Else
             ' The MySQL filter drops only NULL dates, so rows with an empty TaxDepositedDate are
             ' still listed.
-            strSql = "Select TaxDeposited, ReceiptNo0f24G,DDOSeqNo,TaxDepositedDate,BookingStatus From TDS_TRACES_AnnexureI_BIN_Details_16 Where AssesseeNo =" & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(Left(Me.txtAY.Text, 4), "'", "''") & "' And FormType='16' And CertificateNo='" & Replace(txtCertificateNo.Text, "'", "''") & "' And TaxDepositedDate IS NOT NULL  Order by str_to_date(TaxDepositedDate,'%d/%m/%YYYY')"
+            strSql = "Select TaxDeposited, ReceiptNo0f24G,DDOSeqNo,TaxDepositedDate,BookingStatus From TDS_TRACES_AnnexureI_BIN_Details_16 Where AssesseeNo =" & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(Strings.Left(Me.txtAY.Text, 4), "'", "''") & "' And FormType='16' And CertificateNo='" & Replace(txtCertificateNo.Text, "'", "''") & "' And TaxDepositedDate IS NOT NULL  Order by str_to_date(TaxDepositedDate,'%d/%m/%YYYY')"
         End If
         Dim rsAnnexure1 As New DataTable
         CheckDatabaseConnection()
@@ -361,9 +361,9 @@ Partial Public Class frmForm16TRACES
         sprAnnexureI_Sheet1.RowCount = rsAnnexure1.Rows.Count
         sprAnnexureI_Sheet1.DataSource = rsAnnexure1
         If blnIsMySql = False Then
-            strSql = "Select TaxDeposited,BankBranchBSRCode,TaxDepositedDate,ChallanSrNo,BookingStatus From TDS_TRACES_AnnexureII_TDS_Details_16 Where AssesseeNo =" & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(Left(Me.txtAY.Text, 4), "'", "''") & "' And FormType='16' And CertificateNo='" & Replace(txtCertificateNo.Text, "'", "''") & "' And isnull(TaxDepositedDate,'') <> '' Order by Convert(smalldatetime,TaxDepositedDate,103)"
+            strSql = "Select TaxDeposited,BankBranchBSRCode,TaxDepositedDate,ChallanSrNo,BookingStatus From TDS_TRACES_AnnexureII_TDS_Details_16 Where AssesseeNo =" & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(Strings.Left(Me.txtAY.Text, 4), "'", "''") & "' And FormType='16' And CertificateNo='" & Replace(txtCertificateNo.Text, "'", "''") & "' And isnull(TaxDepositedDate,'') <> '' Order by Convert(smalldatetime,TaxDepositedDate,103)"
         Else
-            strSql = "Select TaxDeposited,BankBranchBSRCode,TaxDepositedDate,ChallanSrNo,BookingStatus From TDS_TRACES_AnnexureII_TDS_Details_16 Where AssesseeNo =" & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(Left(Me.txtAY.Text, 4), "'", "''") & "' And FormType='16' And CertificateNo='" & Replace(txtCertificateNo.Text, "'", "''") & "' And TaxDepositedDate IS NOT NULL Order by str_to_date(TaxDepositedDate,'%d/%m/%YYYY')"
+            strSql = "Select TaxDeposited,BankBranchBSRCode,TaxDepositedDate,ChallanSrNo,BookingStatus From TDS_TRACES_AnnexureII_TDS_Details_16 Where AssesseeNo =" & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(Strings.Left(Me.txtAY.Text, 4), "'", "''") & "' And FormType='16' And CertificateNo='" & Replace(txtCertificateNo.Text, "'", "''") & "' And TaxDepositedDate IS NOT NULL Order by str_to_date(TaxDepositedDate,'%d/%m/%YYYY')"
         End If
 
         Dim rsAnnexureII As New DataTable

@@ -1,10 +1,6 @@
 Partial Public Class frmForm16TRACES
     Inherits System.Windows.Forms.Form
 
-    Private Function SqlText(ByVal strValue As String) As String
-        Return Replace(Replace(strValue, "\", "\\"), "'", "''")
-    End Function
-
     Private Sub ReadCertificateDetails(ByVal FVUFields() As String)
         On Error GoTo Err1
 

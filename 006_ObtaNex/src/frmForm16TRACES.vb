@@ -79,8 +79,6 @@ Partial Public Class frmForm16TRACES
     Private blnAutoFillPartB As Boolean
     Private blnMarginChange As Boolean
 
-    Private dblTotalDeposited As Double
-
     Private blnLoadList As Boolean
 
     ''' <summary>

@@ -309,10 +309,8 @@ Err_Handler:
                     im.SetAbsolutePosition(x - vRangeX, y + vRangeY)
                     appearance.SignatureGraphic = im
                     appearance.SignatureGraphic.Alignment = iTextSharp.text.Image.UNDERLYING
-                    appearance.SignatureGraphic.ScaleToFitLineWhenOverflow = True
 
-                    appearance.SignatureRenderingMode =
-                        PdfSignatureAppearance.RenderingMode.GRAPHIC_AND_DESCRIPTION
+                    appearance.Render = PdfSignatureAppearance.SignatureRender.GraphicAndDescription
                 End If
 
                 appearance.Acro6Layers = False
@@ -408,9 +406,7 @@ Err_Handler:
 
                         appearance.SignatureGraphic = im
                         appearance.SignatureGraphic.Alignment = iTextSharp.text.Image.UNDERLYING
-                        appearance.SignatureGraphic.ScaleToFitLineWhenOverflow = True
-                        appearance.SignatureRenderingMode =
-                            PdfSignatureAppearance.RenderingMode.GRAPHIC_AND_DESCRIPTION
+                        appearance.Render = PdfSignatureAppearance.SignatureRender.GraphicAndDescription
                     End If
 
                     appearance.Acro6Layers = False

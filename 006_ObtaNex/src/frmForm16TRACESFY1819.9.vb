@@ -10,14 +10,6 @@ Imports ICSharpCode.SharpZipLib.Zip
 Partial Public Class frmForm16TRACESFY1819
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Doubles single quotes so a value can sit inside a quoted SQL literal, e.g. O'Neil becomes
-    ''' O''Neil. It is meant only for values placed between quotes.
-    ''' </summary>
-    Private Function EscapeSqlText(ByVal strValue As String) As String
-        Return Replace(strValue, "'", "''")
-    End Function
-
     Private Sub LoadSavedList()
         On Error GoTo Err_Load
         ' True only while the list is being rebound. The error path also passes through Exit_Load,

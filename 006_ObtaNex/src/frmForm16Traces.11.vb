@@ -60,10 +60,10 @@ Partial Public Class frmForm16TRACES
 
         ' Existing Part B rows for this PAN and AY are deleted first. The select that follows then
         ' returns an empty table that only supplies the column layout for new rows.
-        strAdd = "Delete From TDS_TRACES_Form_16_PartB Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & EscapeSqlText(Left(txtAY.Text, 4)) & "' And  FormType='16'  And EmployeePAN = '" & EscapeSqlText(strPAN) & "'"
+        strAdd = "Delete From TDS_TRACES_Form_16_PartB Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & EscapeSqlText(Strings.Left(txtAY.Text, 4)) & "' And  FormType='16'  And EmployeePAN = '" & EscapeSqlText(strPAN) & "'"
         RunSql(strAdd)
 
-        strSelectPartB = "Select * From TDS_TRACES_Form_16_PartB Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & EscapeSqlText(Left(txtAY.Text, 4)) & "' And  FormType='16'  And EmployeePAN = '" & EscapeSqlText(strPAN) & "'"
+        strSelectPartB = "Select * From TDS_TRACES_Form_16_PartB Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & EscapeSqlText(Strings.Left(txtAY.Text, 4)) & "' And  FormType='16'  And EmployeePAN = '" & EscapeSqlText(strPAN) & "'"
         dtCntr = GetTable(strSelectPartB)
 
         ''FOR CHECKING REVISED RETURN IS EXECUTED OR NOT
@@ -136,13 +136,13 @@ Partial Public Class frmForm16TRACES
             ' SalRecNo and SalDetailSrNo in the detail tables are matched against SrNo minus one.
             ' SrNo 3 gives 2, and a null SrNo gives -1.
             lngCntr = Val(IIf(IsDBNull(rwTDSReceipt("SrNo")) = True, 0, rwTDSReceipt("SrNo"))) - 1
-            rwCntr("AY") = Left(txtAY.Text, 4)
+            rwCntr("AY") = Strings.Left(txtAY.Text, 4)
             rwCntr("AssesseeNo") = Val(lblAssesseeNo.Text)
             rwCntr("FormType") = "16"
             rwCntr("CertificateNo") = strCertNo
             ' A PAN is ten characters, so anything longer is cut before it is stored.
-            rwCntr("EmployeePAN") = Left(IIf(IsDBNull(rwTDSReceipt("PAN")) = True, "", rwTDSReceipt("PAN")), 10)
-            DeducteePAN = Trim(Left(IIf(IsDBNull(rwTDSReceipt("PAN")) = True, "", rwTDSReceipt("PAN")), 10))
+            rwCntr("EmployeePAN") = Strings.Left(IIf(IsDBNull(rwTDSReceipt("PAN")) = True, "", rwTDSReceipt("PAN")), 10)
+            DeducteePAN = Trim(Strings.Left(IIf(IsDBNull(rwTDSReceipt("PAN")) = True, "", rwTDSReceipt("PAN")), 10))
             rwCntr("SalaryA") = Math.Round(Val(IIf(IsDBNull(rwTDSReceipt("SalaryA")) = True, 0, rwTDSReceipt("SalaryA"))))
             rwCntr("SalaryB") = Math.Round(Val(IIf(IsDBNull(rwTDSReceipt("SalaryB")) = True, 0, rwTDSReceipt("SalaryB"))))
             rwCntr("SalaryC") = Math.Round(Val(IIf(IsDBNull(rwTDSReceipt("SalaryC")) = True, 0, rwTDSReceipt("SalaryC"))))
@@ -199,10 +199,10 @@ Partial Public Class frmForm16TRACES
 
             ' Deleting before selecting leaves an empty table with the right columns for the rows
             ' added below.
-            strAdd = "Delete From TDS_TRACES_Form16_Deduction10_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & EscapeSqlText(Left(txtAY.Text, 4)) & "' And  FormType='16'  And DeducteePAN ='" & EscapeSqlText(strPAN) & "' And CertificateNo='" & EscapeSqlText(strCertNo) & "'"
+            strAdd = "Delete From TDS_TRACES_Form16_Deduction10_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & EscapeSqlText(Strings.Left(txtAY.Text, 4)) & "' And  FormType='16'  And DeducteePAN ='" & EscapeSqlText(strPAN) & "' And CertificateNo='" & EscapeSqlText(strCertNo) & "'"
             RunSql(strAdd)
 
-            strSelect = "Select * From TDS_TRACES_Form16_Deduction10_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & EscapeSqlText(Left(txtAY.Text, 4)) & "' And  FormType='16'  And DeducteePAN ='" & EscapeSqlText(strPAN) & "' And CertificateNo='" & EscapeSqlText(strCertNo) & "'"
+            strSelect = "Select * From TDS_TRACES_Form16_Deduction10_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & EscapeSqlText(Strings.Left(txtAY.Text, 4)) & "' And  FormType='16'  And DeducteePAN ='" & EscapeSqlText(strPAN) & "' And CertificateNo='" & EscapeSqlText(strCertNo) & "'"
             DtAllow = GetTable(strSelect)
 
             Dim rwAllow As DataRow
@@ -224,7 +224,7 @@ Partial Public Class frmForm16TRACES
                             rwAllow = DtAllow.NewRow()
 
                             rwAllow("AssesseeNo") = Val(lblAssesseeNo.Text)
-                            rwAllow("AY") = Left(txtAY.Text, 4)
+                            rwAllow("AY") = Strings.Left(txtAY.Text, 4)
                             rwAllow("FormType") = "16"
                             rwAllow("CertificateNo") = strCertNo
                             rwAllow("DeducteePAN") = strPAN
@@ -241,7 +241,7 @@ Partial Public Class frmForm16TRACES
                         rwAllow = DtAllow.NewRow()
 
                         rwAllow("AssesseeNo") = Val(lblAssesseeNo.Text)
-                        rwAllow("AY") = Left(txtAY.Text, 4)
+                        rwAllow("AY") = Strings.Left(txtAY.Text, 4)
                         rwAllow("FormType") = "16"
                         rwAllow("CertificateNo") = strCertNo
                         rwAllow("DeducteePAN") = strPAN
@@ -261,7 +261,7 @@ Partial Public Class frmForm16TRACES
                             rwAllow = DtAllow.NewRow()
 
                             rwAllow("AssesseeNo") = Val(lblAssesseeNo.Text)
-                            rwAllow("AY") = Left(txtAY.Text, 4)
+                            rwAllow("AY") = Strings.Left(txtAY.Text, 4)
                             rwAllow("FormType") = "16"
                             rwAllow("CertificateNo") = strCertNo
                             rwAllow("DeducteePAN") = strPAN
@@ -276,7 +276,7 @@ Partial Public Class frmForm16TRACES
                         rwAllow = DtAllow.NewRow()
 
                         rwAllow("AssesseeNo") = Val(lblAssesseeNo.Text)
-                        rwAllow("AY") = Left(txtAY.Text, 4)
+                        rwAllow("AY") = Strings.Left(txtAY.Text, 4)
                         rwAllow("FormType") = "16"
                         rwAllow("CertificateNo") = strCertNo
                         rwAllow("DeducteePAN") = strPAN
@@ -290,7 +290,7 @@ Partial Public Class frmForm16TRACES
                 rwAllow = DtAllow.NewRow()
 
                 rwAllow("AssesseeNo") = Val(lblAssesseeNo.Text)
-                rwAllow("AY") = Left(txtAY.Text, 4)
+                rwAllow("AY") = Strings.Left(txtAY.Text, 4)
                 rwAllow("FormType") = "16"
                 rwAllow("CertificateNo") = strCertNo
                 rwAllow("DeducteePAN") = strPAN
@@ -309,10 +309,10 @@ Partial Public Class frmForm16TRACES
             ' Unlike the other detail tables, this delete and select are not limited to the
             ' certificate number. They clear and reload other-income rows for this PAN and AY
             ' under every certificate.
-            strAdd = "Delete From TDS_TRACES_Form16_Other_Income_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & EscapeSqlText(Left(txtAY.Text, 4)) & "' And  FormType='16'  And DeducteePAN ='" & EscapeSqlText(strPAN) & "'"
+            strAdd = "Delete From TDS_TRACES_Form16_Other_Income_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & EscapeSqlText(Strings.Left(txtAY.Text, 4)) & "' And  FormType='16'  And DeducteePAN ='" & EscapeSqlText(strPAN) & "'"
             RunSql(strAdd)
 
-            strSelect = "Select * From TDS_TRACES_Form16_Other_Income_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & EscapeSqlText(Left(txtAY.Text, 4)) & "' And  FormType='16'  And DeducteePAN ='" & EscapeSqlText(strPAN) & "'"
+            strSelect = "Select * From TDS_TRACES_Form16_Other_Income_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & EscapeSqlText(Strings.Left(txtAY.Text, 4)) & "' And  FormType='16'  And DeducteePAN ='" & EscapeSqlText(strPAN) & "'"
             dtVIADed = GetTable(strSelect)
 
             Dim rwVIADed As DataRow
@@ -333,7 +333,7 @@ Partial Public Class frmForm16TRACES
 
                             rwVIADed = dtVIADed.NewRow()
                             rwVIADed("AssesseeNo") = Val(lblAssesseeNo.Text)
-                            rwVIADed("AY") = Left(txtAY.Text, 4)
+                            rwVIADed("AY") = Strings.Left(txtAY.Text, 4)
                             rwVIADed("FormType") = "16"
                             rwVIADed("CertificateNo") = strCertNo
                             rwVIADed("DeducteePAN") = strPAN
@@ -349,7 +349,7 @@ Partial Public Class frmForm16TRACES
                         rwVIADed = dtVIADed.NewRow()
 
                         rwVIADed("AssesseeNo") = Val(lblAssesseeNo.Text)
-                        rwVIADed("AY") = Left(txtAY.Text, 4)
+                        rwVIADed("AY") = Strings.Left(txtAY.Text, 4)
                         rwVIADed("FormType") = "16"
                         rwVIADed("CertificateNo") = strCertNo
                         rwVIADed("DeducteePAN") = strPAN
@@ -370,7 +370,7 @@ Partial Public Class frmForm16TRACES
                             rwVIADed = dtVIADed.NewRow()
 
                             rwVIADed("AssesseeNo") = Val(lblAssesseeNo.Text)
-                            rwVIADed("AY") = Left(txtAY.Text, 4)
+                            rwVIADed("AY") = Strings.Left(txtAY.Text, 4)
                             rwVIADed("FormType") = "16"
                             rwVIADed("CertificateNo") = strCertNo
                             rwVIADed("DeducteePAN") = strPAN
@@ -386,7 +386,7 @@ Partial Public Class frmForm16TRACES
                         rwVIADed = dtVIADed.NewRow()
 
                         rwVIADed("AssesseeNo") = Val(lblAssesseeNo.Text)
-                        rwVIADed("AY") = Left(txtAY.Text, 4)
+                        rwVIADed("AY") = Strings.Left(txtAY.Text, 4)
                         rwVIADed("FormType") = "16"
                         rwVIADed("CertificateNo") = strCertNo
                         rwVIADed("DeducteePAN") = strPAN
@@ -400,7 +400,7 @@ Partial Public Class frmForm16TRACES
             Else
                 rwVIADed = dtVIADed.NewRow()
                 rwVIADed("AssesseeNo") = Val(lblAssesseeNo.Text)
-                rwVIADed("AY") = Left(txtAY.Text, 4)
+                rwVIADed("AY") = Strings.Left(txtAY.Text, 4)
                 rwVIADed("FormType") = "16"
                 rwVIADed("DeducteePAN") = strPAN
                 rwVIADed("CertificateNo") = strCertNo
@@ -422,14 +422,14 @@ Partial Public Class frmForm16TRACES
 
             ' Built from fy the same way as the receipt table name. "2024-2025" gives
             ' TDS_DeductionDetails_2024_2025.
-            strDeductionDetailsTable = "TDS_DeductionDetails_" & fy.Substring(0, 4) & "_" & Right(fy, 4)
+            strDeductionDetailsTable = "TDS_DeductionDetails_" & fy.Substring(0, 4) & "_" & Strings.Right(fy, 4)
 
             dblTotIncom80C = 0
 
-            strAdd = "Delete From TDS_TRACES_Form16_Investment_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & EscapeSqlText(Left(txtAY.Text, 4)) & "' And  FormType='16'  And DeducteePAN ='" & EscapeSqlText(strPAN) & "' And CertificateNo='" & EscapeSqlText(strCertNo) & "'"
+            strAdd = "Delete From TDS_TRACES_Form16_Investment_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & EscapeSqlText(Strings.Left(txtAY.Text, 4)) & "' And  FormType='16'  And DeducteePAN ='" & EscapeSqlText(strPAN) & "' And CertificateNo='" & EscapeSqlText(strCertNo) & "'"
             RunSql(strAdd)
 
-            strSelect = "Select * From TDS_TRACES_Form16_Investment_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & EscapeSqlText(Left(txtAY.Text, 4)) & "' And  FormType='16'  And DeducteePAN ='" & EscapeSqlText(strPAN) & "' And CertificateNo='" & EscapeSqlText(strCertNo) & "'"
+            strSelect = "Select * From TDS_TRACES_Form16_Investment_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & EscapeSqlText(Strings.Left(txtAY.Text, 4)) & "' And  FormType='16'  And DeducteePAN ='" & EscapeSqlText(strPAN) & "' And CertificateNo='" & EscapeSqlText(strCertNo) & "'"
             dtVIA = GetTable(strSelect)
 
 
@@ -440,7 +440,7 @@ Partial Public Class frmForm16TRACES
                 rowVIA = dtVIA.NewRow()
 
                 rowVIA("AssesseeNo") = Val(lblAssesseeNo.Text)
-                rowVIA("AY") = Left(txtAY.Text, 4)
+                rowVIA("AY") = Strings.Left(txtAY.Text, 4)
                 rowVIA("FormType") = "16"
                 rowVIA("DeducteePAN") = strPAN
                 rowVIA("CertificateNo") = strCertNo
@@ -468,7 +468,7 @@ Partial Public Class frmForm16TRACES
                         rowVIA = dtVIA.NewRow()
 
                         rowVIA("AssesseeNo") = Val(lblAssesseeNo.Text)
-                        rowVIA("AY") = Left(txtAY.Text, 4)
+                        rowVIA("AY") = Strings.Left(txtAY.Text, 4)
                         rowVIA("FormType") = "16"
                         rowVIA("DeducteePAN") = strPAN
                         rowVIA("CertificateNo") = strCertNo
@@ -485,7 +485,7 @@ Partial Public Class frmForm16TRACES
                             rowVIA = dtVIA.NewRow()
 
                             rowVIA("AssesseeNo") = Val(lblAssesseeNo.Text)
-                            rowVIA("AY") = Left(txtAY.Text, 4)
+                            rowVIA("AY") = Strings.Left(txtAY.Text, 4)
                             rowVIA("FormType") = "16"
                             rowVIA("DeducteePAN") = strPAN
                             rowVIA("CertificateNo") = strCertNo
@@ -510,7 +510,7 @@ Partial Public Class frmForm16TRACES
                         rowVIA = dtVIA.NewRow()
 
                         rowVIA("AssesseeNo") = Val(lblAssesseeNo.Text)
-                        rowVIA("AY") = Left(txtAY.Text, 4)
+                        rowVIA("AY") = Strings.Left(txtAY.Text, 4)
                         rowVIA("FormType") = "16"
                         rowVIA("DeducteePAN") = strPAN
                         rowVIA("CertificateNo") = strCertNo
@@ -527,7 +527,7 @@ Partial Public Class frmForm16TRACES
                             rowVIA = dtVIA.NewRow()
 
                             rowVIA("AssesseeNo") = Val(lblAssesseeNo.Text)
-                            rowVIA("AY") = Left(txtAY.Text, 4)
+                            rowVIA("AY") = Strings.Left(txtAY.Text, 4)
                             rowVIA("FormType") = "16"
                             rowVIA("DeducteePAN") = strPAN
                             rowVIA("CertificateNo") = strCertNo
@@ -559,10 +559,10 @@ Partial Public Class frmForm16TRACES
 
             Dim dtAggVIADed As DataTable
 
-            strAdd = "Delete From TDS_TRACES_Form16_ChapVIA_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & EscapeSqlText(Left(txtAY.Text, 4)) & "' And  FormType='16'  And DeducteePAN ='" & EscapeSqlText(strPAN) & "' And CertificateNo='" & EscapeSqlText(strCertNo) & "'"
+            strAdd = "Delete From TDS_TRACES_Form16_ChapVIA_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & EscapeSqlText(Strings.Left(txtAY.Text, 4)) & "' And  FormType='16'  And DeducteePAN ='" & EscapeSqlText(strPAN) & "' And CertificateNo='" & EscapeSqlText(strCertNo) & "'"
             RunSql(strAdd)
 
-            strSelect = "Select * From TDS_TRACES_Form16_ChapVIA_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & EscapeSqlText(Left(txtAY.Text, 4)) & "' And  FormType='16'  And DeducteePAN ='" & EscapeSqlText(strPAN) & "' And CertificateNo='" & EscapeSqlText(strCertNo) & "'"
+            strSelect = "Select * From TDS_TRACES_Form16_ChapVIA_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & EscapeSqlText(Strings.Left(txtAY.Text, 4)) & "' And  FormType='16'  And DeducteePAN ='" & EscapeSqlText(strPAN) & "' And CertificateNo='" & EscapeSqlText(strCertNo) & "'"
             dtAggVIADed = GetTable(strSelect)
 
             Dim rwAggVIADed As DataRow
@@ -574,7 +574,7 @@ Partial Public Class frmForm16TRACES
                 rwAggVIADed = dtAggVIADed.NewRow()
 
                 rwAggVIADed("AssesseeNo") = Val(lblAssesseeNo.Text)
-                rwAggVIADed("AY") = Left(txtAY.Text, 4)
+                rwAggVIADed("AY") = Strings.Left(txtAY.Text, 4)
                 rwAggVIADed("FormType") = "16"
                 rwAggVIADed("DeducteePAN") = strPAN
                 rwAggVIADed("CertificateNo") = strCertNo
@@ -604,7 +604,7 @@ Partial Public Class frmForm16TRACES
                         rwAggVIADed = dtAggVIADed.NewRow()
 
                         rwAggVIADed("AssesseeNo") = Val(lblAssesseeNo.Text)
-                        rwAggVIADed("AY") = Left(txtAY.Text, 4)
+                        rwAggVIADed("AY") = Strings.Left(txtAY.Text, 4)
                         rwAggVIADed("FormType") = "16"
                         rwAggVIADed("DeducteePAN") = strPAN
                         rwAggVIADed("CertificateNo") = strCertNo
@@ -624,7 +624,7 @@ Partial Public Class frmForm16TRACES
                             rwAggVIADed = dtAggVIADed.NewRow()
 
                             rwAggVIADed("AssesseeNo") = Val(lblAssesseeNo.Text)
-                            rwAggVIADed("AY") = Left(txtAY.Text, 4)
+                            rwAggVIADed("AY") = Strings.Left(txtAY.Text, 4)
                             rwAggVIADed("FormType") = "16"
                             rwAggVIADed("DeducteePAN") = strPAN
                             rwAggVIADed("CertificateNo") = strCertNo
@@ -648,7 +648,7 @@ Partial Public Class frmForm16TRACES
                         rwAggVIADed = dtAggVIADed.NewRow()
 
                         rwAggVIADed("AssesseeNo") = Val(lblAssesseeNo.Text)
-                        rwAggVIADed("AY") = Left(txtAY.Text, 4)
+                        rwAggVIADed("AY") = Strings.Left(txtAY.Text, 4)
                         rwAggVIADed("FormType") = "16"
                         rwAggVIADed("DeducteePAN") = strPAN
                         rwAggVIADed("CertificateNo") = strCertNo
@@ -668,7 +668,7 @@ Partial Public Class frmForm16TRACES
                             rwAggVIADed = dtAggVIADed.NewRow()
 
                             rwAggVIADed("AssesseeNo") = Val(lblAssesseeNo.Text)
-                            rwAggVIADed("AY") = Left(txtAY.Text, 4)
+                            rwAggVIADed("AY") = Strings.Left(txtAY.Text, 4)
                             rwAggVIADed("FormType") = "16"
                             rwAggVIADed("DeducteePAN") = strPAN
                             rwAggVIADed("CertificateNo") = strCertNo
@@ -695,7 +695,7 @@ Partial Public Class frmForm16TRACES
                 rwAggVIADed = dtAggVIADed.NewRow()
 
                 rwAggVIADed("AssesseeNo") = Val(lblAssesseeNo.Text)
-                rwAggVIADed("AY") = Left(txtAY.Text, 4)
+                rwAggVIADed("AY") = Strings.Left(txtAY.Text, 4)
                 rwAggVIADed("FormType") = "16"
                 rwAggVIADed("DeducteePAN") = strPAN
                 rwAggVIADed("CertificateNo") = strCertNo

@@ -36,18 +36,18 @@ Partial Public Class frmForm27D
         imap = Me.sprPaymentSummary.GetInputMap(InputMapMode.WhenFocused)
         ' F2 starts editing the current cell while the grid has focus; the same key map is added
         ' to each grid.
-        imap.Put(New Keystroke(Keys.F2, Keys.None), FarPoint.Win.Spread.SpreadActions.StartEditing)
+        imap.Put(New Keystroke(System.Windows.Forms.Keys.F2, System.Windows.Forms.Keys.None), FarPoint.Win.Spread.SpreadActions.StartEditing)
 
         imap = Me.sprAnnexureI.GetInputMap(InputMapMode.WhenFocused)
-        imap.Put(New Keystroke(Keys.F2, Keys.None), FarPoint.Win.Spread.SpreadActions.StartEditing)
+        imap.Put(New Keystroke(System.Windows.Forms.Keys.F2, System.Windows.Forms.Keys.None), FarPoint.Win.Spread.SpreadActions.StartEditing)
 
         imap = Me.sprAnnexureII.GetInputMap(InputMapMode.WhenFocused)
-        imap.Put(New Keystroke(Keys.F2, Keys.None), FarPoint.Win.Spread.SpreadActions.StartEditing)
+        imap.Put(New Keystroke(System.Windows.Forms.Keys.F2, System.Windows.Forms.Keys.None), FarPoint.Win.Spread.SpreadActions.StartEditing)
 
         tab27D.Width = MDIParent1.Width - 30
 
         imap = Me.sprRegister.GetInputMap(InputMapMode.WhenFocused)
-        imap.Put(New Keystroke(Keys.F2, Keys.None), FarPoint.Win.Spread.SpreadActions.StartEditing)
+        imap.Put(New Keystroke(System.Windows.Forms.Keys.F2, System.Windows.Forms.Keys.None), FarPoint.Win.Spread.SpreadActions.StartEditing)
         tab27D.Width = MDIParent1.Width - 30
 
         ' The screen, the panel, the buttons and the tab all reuse the image from

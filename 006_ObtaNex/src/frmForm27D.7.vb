@@ -317,12 +317,4 @@ Err_Handler:
         Resume Exit_Handler
     End Sub
 
-    ''' <summary>
-    ''' Prepares text for a single-quoted SQL literal. Backslashes are doubled and single quotes are
-    ''' doubled, so O'Brien becomes O''Brien and C:\x becomes C:\\x.
-    ''' </summary>
-    Private Function SqlText(strValue As String) As String
-        SqlText = Replace(Replace(strValue, "\", "\\"), "'", "''")
-    End Function
-
 End Class

@@ -18,7 +18,7 @@ Partial Public Class frmForm27D
 
         Dim strQry As String : Dim lngCertificateID As Long : Dim j As Integer = 1
 
-        strQry = "Select * From TDS_Form27D Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & txtAY.Text & "' And Quarter = '" & "Quarter-" & Right(cboQuarter.Text, 1) & "'"
+        strQry = "Select * From TDS_Form27D Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & txtAY.Text & "' And Quarter = '" & "Quarter-" & Strings.Right(cboQuarter.Text, 1) & "'"
 
         If rad27EQ.Checked = True Then
             strQry = strQry & " And CertificateGeneratedFrom = '" & "27EQ'"
@@ -67,7 +67,7 @@ Partial Public Class frmForm27D
             sprRegister_Sheet1.Cells(j, 9).Text = IIf(IsDBNull(dr("DeducteePAN")) = True, "", dr("DeducteePAN"))
             sprRegister_Sheet1.Cells(j, 10).Text = IIf(IsDBNull(dr("DeducteeAddress")) = True, "", dr("DeducteeAddress"))
 
-            strQry = "Select CertificateID,Count(*) as PaymentSummaryRecords,Sum(AmountPaid)as PaymentSummaryTotalAmount From TDS_Form27D_PaymentSummary  Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & txtAY.Text & "' And Quarter = '" & "Quarter-" & Right(cboQuarter.Text, 1) & "' And CertificateID =" & lngCertificateID & " Group By CertificateID"
+            strQry = "Select CertificateID,Count(*) as PaymentSummaryRecords,Sum(AmountPaid)as PaymentSummaryTotalAmount From TDS_Form27D_PaymentSummary  Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & txtAY.Text & "' And Quarter = '" & "Quarter-" & Strings.Right(cboQuarter.Text, 1) & "' And CertificateID =" & lngCertificateID & " Group By CertificateID"
 
             If Not blnIsMySql Then
 
@@ -98,7 +98,7 @@ Partial Public Class frmForm27D
             sprRegister_Sheet1.Cells(j, 13).Text = IIf(IsDBNull(dr("TotalTaxDeducted")) = True, "0", dr("TotalTaxDeducted"))
             sprRegister_Sheet1.Cells(j, 14).Text = IIf(IsDBNull(dr("TotalTaxDeposited")) = True, "0", dr("TotalTaxDeposited"))
 
-            strQry = "Select CertificateID,Count(*) as AnnexureIRecords From TDS_Form27D_AnnexureI  Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & txtAY.Text & "' And Quarter = '" & "Quarter-" & Right(cboQuarter.Text, 1) & "' And CertificateID =" & lngCertificateID & " Group By CertificateID"
+            strQry = "Select CertificateID,Count(*) as AnnexureIRecords From TDS_Form27D_AnnexureI  Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & txtAY.Text & "' And Quarter = '" & "Quarter-" & Strings.Right(cboQuarter.Text, 1) & "' And CertificateID =" & lngCertificateID & " Group By CertificateID"
 
             If Not blnIsMySql Then
 
@@ -122,7 +122,7 @@ Partial Public Class frmForm27D
 
             End If
 
-            strQry = "Select CertificateID,Count(*) as AnnexureIIRecords From TDS_Form27D_AnnexureII  Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & txtAY.Text & "' And Quarter = '" & "Quarter-" & Right(cboQuarter.Text, 1) & "' And CertificateID =" & lngCertificateID & " Group By CertificateID"
+            strQry = "Select CertificateID,Count(*) as AnnexureIIRecords From TDS_Form27D_AnnexureII  Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & txtAY.Text & "' And Quarter = '" & "Quarter-" & Strings.Right(cboQuarter.Text, 1) & "' And CertificateID =" & lngCertificateID & " Group By CertificateID"
 
             If Not blnIsMySql Then
 
@@ -181,7 +181,7 @@ L3:
             strCertificateNumber = Replace(sprRegister_Sheet1.Cells(j, 4).Text, "'", "''")
             strCertificateStatus = Replace(sprRegister_Sheet1.Cells(j, 5).Text, "'", "''")
 
-            strQry = "Update [TDS_Form27D] Set CertificateNumber = '" & strCertificateNumber & "', CertificateStatus = '" & strCertificateStatus & "' Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & txtAY.Text & "' And Quarter = '" & "Quarter-" & Right(cboQuarter.Text, 1) & "'"
+            strQry = "Update [TDS_Form27D] Set CertificateNumber = '" & strCertificateNumber & "', CertificateStatus = '" & strCertificateStatus & "' Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & txtAY.Text & "' And Quarter = '" & "Quarter-" & Strings.Right(cboQuarter.Text, 1) & "'"
 
             If rad27EQ.Checked = True Then
                 strQry = strQry & " And CertificateGeneratedFrom = '" & "27EQ'"
@@ -266,7 +266,7 @@ L1:
         Dim strReportFormula As String = ""
         Dim strOrder As String = ""
 
-        Dim strQry As String = "Select * From TDS_Form27D Form27D Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & txtAY.Text & "' And Quarter = '" & "Quarter-" & Right(cboQuarter.Text, 1) & "'"
+        Dim strQry As String = "Select * From TDS_Form27D Form27D Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & txtAY.Text & "' And Quarter = '" & "Quarter-" & Strings.Right(cboQuarter.Text, 1) & "'"
 
         If rad27EQ.Checked = True Then
             strQry = strQry & " And CertificateGeneratedFrom = '" & "27EQ'"
@@ -286,7 +286,7 @@ L1:
         strQry = strQry & " Order by DeducteeName"
         dtbForm27D = Connect.GetTable(strQry)
 
-        strQry = "Select * From TDS_Form27D_AnnexureI Form27DAnnexure1 Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & txtAY.Text & "' And Quarter = '" & "Quarter-" & Right(cboQuarter.Text, 1) & "' "
+        strQry = "Select * From TDS_Form27D_AnnexureI Form27DAnnexure1 Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & txtAY.Text & "' And Quarter = '" & "Quarter-" & Strings.Right(cboQuarter.Text, 1) & "' "
 
         If chkSelectedRecord.Checked = True Then
             strQry = strQry & " And CertificateID =" & Val(lblCertificateID.Text)
@@ -299,7 +299,7 @@ L1:
 
         dtbAnnexureI = Connect.GetTable(strQry)
 
-        strQry = "Select * From TDS_Form27D_AnnexureII Form27DAnnexure2 Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & txtAY.Text & "' And Quarter = '" & "Quarter-" & Right(cboQuarter.Text, 1) & "'"
+        strQry = "Select * From TDS_Form27D_AnnexureII Form27DAnnexure2 Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & txtAY.Text & "' And Quarter = '" & "Quarter-" & Strings.Right(cboQuarter.Text, 1) & "'"
 
         If chkSelectedRecord.Checked = True Then
             strQry = strQry & " And CertificateID =" & Val(lblCertificateID.Text)
@@ -312,7 +312,7 @@ L1:
 
         dtbAnnexureII = Connect.GetTable(strQry)
 
-        strQry = "Select * From TDS_Form27D_PaymentSummary Form27DPayment Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & txtAY.Text & "' And Quarter = '" & "Quarter-" & Right(cboQuarter.Text, 1) & "'"
+        strQry = "Select * From TDS_Form27D_PaymentSummary Form27DPayment Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & txtAY.Text & "' And Quarter = '" & "Quarter-" & Strings.Right(cboQuarter.Text, 1) & "'"
 
         If chkSelectedRecord.Checked = True Then
             strQry = strQry & " And CertificateID =" & Val(lblCertificateID.Text)

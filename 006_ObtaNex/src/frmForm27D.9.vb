@@ -306,8 +306,7 @@ ErrFill:
 
                     objSignatureAppearance.SignatureGraphic = waterMarkImg
                     objSignatureAppearance.SignatureGraphic.Alignment = iTextSharp.text.Image.UNDERLYING
-                    objSignatureAppearance.SignatureGraphic.ScaleToFitLineWhenOverflow = True
-                    objSignatureAppearance.SignatureRenderingMode = PdfSignatureAppearance.RenderingMode.GRAPHIC_AND_DESCRIPTION
+                    objSignatureAppearance.Render = PdfSignatureAppearance.SignatureRender.GraphicAndDescription
 
                 End If
 
@@ -391,8 +390,7 @@ ErrFill:
 
                         objSignatureAppearance.SignatureGraphic = waterMarkImg
                         objSignatureAppearance.SignatureGraphic.Alignment = iTextSharp.text.Image.UNDERLYING
-                        objSignatureAppearance.SignatureGraphic.ScaleToFitLineWhenOverflow = True
-                        objSignatureAppearance.SignatureRenderingMode = PdfSignatureAppearance.RenderingMode.GRAPHIC_AND_DESCRIPTION
+                        objSignatureAppearance.Render = PdfSignatureAppearance.SignatureRender.GraphicAndDescription
                     End If
 
                     objSignatureAppearance.Acro6Layers = False

@@ -3,7 +3,7 @@ Partial Public Class frmNonSalaryNonResidence
     Inherits System.Windows.Forms.Form
 
     Private Sub EPaymentToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles EPaymentToolStripMenuItem.Click
-        EPayment()
+        WebPayment()
     End Sub
     Private Sub PreviewChallanToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles PreviewChallanToolStripMenuItem.Click
         ' With On Error Resume Next, any failing step is skipped and the preview still opens. This

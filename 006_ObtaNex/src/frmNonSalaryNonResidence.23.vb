@@ -15,7 +15,7 @@ Partial Public Class frmNonSalaryNonResidence
         End If
 
         If LicenseType = License_Type.LIC_VERSION Then
-            If LicenseProduct = License_Product.TAXPRO_SALARY Or LicenseProduct = License_Product.TAXPRO_TCS Then
+            If LicenseProduct = License_Product.ETDS_STANDARD Or LicenseProduct = License_Product.ETDS_PROFESSIONAL Then
                 MsgBox("FVU Generation From Computation is available only in e-TDS Corporate License.", MsgBoxStyle.Information)
                 Exit Sub
             End If

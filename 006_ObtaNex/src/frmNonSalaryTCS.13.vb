@@ -289,15 +289,6 @@ Err_Handler:
     End Sub
 
     ''' <summary>
-    ''' This escapes a value for use inside single quotes only. MySQL uses the connector's escaping,
-    ''' which also covers backslashes; SQL Server only needs quotes doubled.
-    ''' </summary>
-    Private Function SqlText(ByVal strValue As String) As String
-        If blnIsMySql Then Return MySqlClient.MySqlHelper.EscapeString(strValue)
-        Return strValue.Replace("'", "''")
-    End Function
-
-    ''' <summary>
     ''' Saves every grid row to TDS_ComputationChallan. Rows with a ChallanID in column 1 update the
     ''' stored row, and rows without one are inserted. Only the rows named in the grid are loaded;
     ''' when there are none, the assessee's rows are loaded and serve as the insert target.

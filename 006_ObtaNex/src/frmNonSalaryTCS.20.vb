@@ -6,7 +6,7 @@ Partial Public Class frmNonSalaryTCS
     Inherits System.Windows.Forms.Form
 
     Private Sub EPaymentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EPaymentToolStripMenuItem.Click
-        Call EPayment()
+        Call WebPayment()
     End Sub
     Private Sub PreviewChallanToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PreviewChallanToolStripMenuItem.Click
         ' With Resume Next, a failed step is skipped and the preview still opens, showing only the

@@ -17,9 +17,9 @@ Partial Public Class frmNonSalaryTCS
 
         If LicenseType = License_Type.LIC_VERSION Then
             Select Case LicenseProduct
-                ' An empty case lets these two products continue. Every other licensed product is
+                ' An empty case lets the corporate product continue. Every other licensed product is
                 ' stopped.
-                Case License_Product.CLIENT_CORPORATE, License_Product.CLIENT_ICAI
+                Case License_Product.ETDS_CORPORATE
                 Case Else
                     MsgBox("FVU Generation From Computation is available only in e-TDS Corporate License.", MsgBoxStyle.Information)
                     Exit Sub

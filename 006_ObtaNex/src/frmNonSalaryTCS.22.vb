@@ -138,9 +138,9 @@ Partial Public Class frmNonSalaryTCS
             ' For lblFY "2024-2025" this writes "2025" followed by 25 + 1, giving AY "202526".
             ' The FY field below gives "202425". Both rely on lblFY having the "yyyy-yyyy"
             ' form.
-            lineOutput = lineOutput & Right(lblFY.Text, 4) & (Val(Right(lblFY.Text, 2)) + 1).ToString & "^" ' TDS_AY,
+            lineOutput = lineOutput & Strings.Right(lblFY.Text, 4) & (Val(Strings.Right(lblFY.Text, 2)) + 1).ToString & "^" ' TDS_AY,
 
-            lineOutput = lineOutput & Left(lblFY.Text, 4) & Right(lblFY.Text, 2) & "^" ' TDS_FY,
+            lineOutput = lineOutput & Strings.Left(lblFY.Text, 4) & Strings.Right(lblFY.Text, 2) & "^" ' TDS_FY,
 
             lineOutput = lineOutput & cboQuarter.Text & "^" ' TDS_Quarter,
             lineOutput = lineOutput & txtDeductorName.Text.Trim.ToUpper & "^" ' TDS_Deductor_Name,
@@ -888,7 +888,7 @@ Partial Public Class frmNonSalaryTCS
             End If
         End If
         ' For quarter Q3 and lblFY "2024-2025" the name is "27A_<TAN>_27EQ_Q3_202425.pdf".
-        FileNo27EQ = "27A_" & frmAssesseeIndex.txtTAN.Text & "_27EQ_" & cboQuarter.Text & "_" & Left(lblFY.Text, 4) & Right(lblFY.Text, 2) & ".pdf"
+        FileNo27EQ = "27A_" & frmAssesseeIndex.txtTAN.Text & "_27EQ_" & cboQuarter.Text & "_" & Strings.Left(lblFY.Text, 4) & Strings.Right(lblFY.Text, 2) & ".pdf"
 
         If System.IO.File.Exists(str27APath & FileNo27EQ) Then
             My.Computer.FileSystem.DeleteFile(str27APath & FileNo27EQ)

@@ -226,14 +226,6 @@ L1:
         Resume L0
     End Sub
 
-    Private Function SqlText(ByVal strValue As String) As String
-        If strValue Is Nothing Then Return ""
-        If blnIsMySql = False Then
-            Return strValue.Replace("'", "''")
-        End If
-        Return MySql.Data.MySqlClient.MySqlHelper.EscapeString(strValue)
-    End Function
-
     Private Sub btnCancel_MouseHover(ByVal sender As Object, ByVal e As EventArgs) Handles btnCancel.MouseHover
         btnCancel.BackgroundImage = frmAssesseeIndex.btnImage.Image
     End Sub

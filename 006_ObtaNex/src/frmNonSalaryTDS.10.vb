@@ -1,16 +1,6 @@
 Partial Public Class frmNonSalaryTDS
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Under MySQL, backslashes are doubled first because MySQL treats backslash as an escape
-    ''' character. Otherwise a trailing backslash would escape the closing quote. Single quotes are
-    ''' then doubled for every database.
-    ''' </summary>
-    Private Function SqlText(ByVal strValue As String) As String
-        If blnIsMySql = True Then strValue = Replace(strValue, "\", "\\")
-        Return Replace(strValue, "'", "''")
-    End Function
-
     Private Sub SaveDeductorInfo()
         'update DeductorInfo
         On Error GoTo ErrPart

@@ -20,7 +20,7 @@ Partial Public Class frmNonSalaryTDS
     Inherits System.Windows.Forms.Form
 
     Private Sub EPaymentToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EPaymentToolStripMenuItem.Click
-        EPayment()
+        WebPayment()
     End Sub
 
     Private Sub PreviewChallanToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PreviewChallanToolStripMenuItem.Click

@@ -25,7 +25,7 @@ Partial Public Class frmNonSalaryTDS
         Else
             If LicenseType = License_Type.LIC_VERSION Then
                 Select Case LicenseProduct
-                    Case License_Product.PRODUCT_TCS_PRO, License_Product.PRODUCT_TDS_NONCORP
+                    Case License_Product.ETDS_STANDARD, License_Product.ETDS_PROFESSIONAL
                         MsgBox("FVU Generation From Computation is available only in e-TDS Corporate License.", MsgBoxStyle.Information)
                         Exit Sub
                 End Select

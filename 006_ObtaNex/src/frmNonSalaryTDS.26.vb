@@ -252,7 +252,7 @@ Err_Handler:
                     ' If no master entry matches the section, Deductorlist is Nothing. The next
                     ' access then jumps to the handler before the update, so none of the import is
                     ' saved.
-                    Dim Deductorlist = lstSecMaster.FirstOrDefault(Function(sec) sec.SectionName = TDSSection)
+                    Dim Deductorlist = lstSecMaster.FirstOrDefault(Function(sec) sec.TDSSection = TDSSection)
 
                     ' 194I(a) and 194I(b) are split here, before the master lookup is used. Both
                     ' are stored as 194I, and the nature text is what UpdateTDSReturnSectionCode

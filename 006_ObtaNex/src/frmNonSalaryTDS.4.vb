@@ -34,7 +34,7 @@ Partial Public Class frmNonSalaryTDS
         Dim pDateCellType As DateTimeCellType
 
         pDateCellType = New DateTimeCellType
-        pDateCellType.DateTimeFormat = DateTimeFormat.UserDefined
+        pDateCellType.DateTimeFormat = FarPoint.Win.Spread.CellType.DateTimeFormat.UserDefined
 
         pDateCellType.CalendarDayFont = New System.Drawing.Font("Microsoft Sans Serif", 8, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
         pDateCellType.CalendarSurroundingDaysColor = System.Drawing.SystemColors.GrayText

@@ -225,19 +225,6 @@ Err_Renamed:
         Resume Exit_Here
     End Sub
     ''' <summary>
-    ''' Escapes a value for use inside single quotes in SQL text. Every engine gets doubled
-    ''' quotes. MySQL also gets doubled backslashes, because MySQL treats a backslash in a
-    ''' string literal as an escape. For example, O'Neil\A becomes O''Neil\\A on MySQL and
-    ''' O''Neil\A on SQL Server.
-    ''' </summary>
-    Private Function SqlText(ByVal strValue As String) As String
-        Dim strEscaped As String = Replace(strValue, "'", "''")
-        If blnIsMySql = True Then
-            strEscaped = Replace(strEscaped, "\", "\\")
-        End If
-        Return strEscaped
-    End Function
-    ''' <summary>
     ''' Ensures TDS_ComputationChallan exists. If the table already exists, it tries to add
     ''' FormType and change MinorHead. Those ALTERs are attempted on every call.
     ''' </summary>

@@ -13,8 +13,8 @@ Partial Public Class frmSalaryTDSComputation
         drSal.Item("EmployeeName") = Trim(FVUFields(8))
         drSal.Item("Designation") = ""
         drSal.Item("Category") = Trim(FVUFields(9))
-        drSal.Item("PeriodFrom") = Left(FVUFields(10), 2) & "/" & Mid(FVUFields(10), 3, 2) & "/" & Right(FVUFields(10), 4)
-        drSal.Item("PeriodTo") = Left(FVUFields(11), 2) & "/" & Mid(FVUFields(11), 3, 2) & "/" & Right(FVUFields(11), 4)
+        drSal.Item("PeriodFrom") = Strings.Left(FVUFields(10), 2) & "/" & Mid(FVUFields(10), 3, 2) & "/" & Strings.Right(FVUFields(10), 4)
+        drSal.Item("PeriodTo") = Strings.Left(FVUFields(11), 2) & "/" & Mid(FVUFields(11), 3, 2) & "/" & Strings.Right(FVUFields(11), 4)
 
         If cboReturnType.Text = "Revised" Or strTypeOfFile = "Consolidate" Then
             On Error Resume Next
@@ -77,8 +77,8 @@ Partial Public Class frmSalaryTDSComputation
             End If
             drSal.Item("WhetherContributionsPaidByTrusteesSuperannuationFund") = FVUFields(59)
             drSal.Item("NameOfSuperannuationFund") = FVUFields(60)
-            drSal.Item("DateFromWhichContributed") = Left(FVUFields(61), 2) & "/" & Mid(FVUFields(61), 3, 2) & "/" & Right(FVUFields(61), 4)
-            drSal.Item("DateToWhichContributed") = Left(FVUFields(62), 2) & "/" & Mid(FVUFields(62), 3, 2) & "/" & Right(FVUFields(62), 4)
+            drSal.Item("DateFromWhichContributed") = Strings.Left(FVUFields(61), 2) & "/" & Mid(FVUFields(61), 3, 2) & "/" & Strings.Right(FVUFields(61), 4)
+            drSal.Item("DateToWhichContributed") = Strings.Left(FVUFields(62), 2) & "/" & Mid(FVUFields(62), 3, 2) & "/" & Strings.Right(FVUFields(62), 4)
             drSal.Item("AmountOfContributionRepaid") = Val(FVUFields(63))
             drSal.Item("AverageRateOfDeductionOfTax") = Val(FVUFields(64))
             drSal.Item("AmountOfTaxDeductedOnSuperannuationFund") = Val(FVUFields(65))
@@ -154,8 +154,8 @@ Partial Public Class frmSalaryTDSComputation
             End If
             drSal.Item("WhetherContributionsPaidByTrusteesSuperannuationFund") = FVUFields(58)
             drSal.Item("NameOfSuperannuationFund") = FVUFields(59)
-            drSal.Item("DateFromWhichContributed") = Left(FVUFields(60), 2) & "/" & Mid(FVUFields(60), 3, 2) & "/" & Right(FVUFields(60), 4)
-            drSal.Item("DateToWhichContributed") = Left(FVUFields(61), 2) & "/" & Mid(FVUFields(61), 3, 2) & "/" & Right(FVUFields(61), 4)
+            drSal.Item("DateFromWhichContributed") = Strings.Left(FVUFields(60), 2) & "/" & Mid(FVUFields(60), 3, 2) & "/" & Strings.Right(FVUFields(60), 4)
+            drSal.Item("DateToWhichContributed") = Strings.Left(FVUFields(61), 2) & "/" & Mid(FVUFields(61), 3, 2) & "/" & Strings.Right(FVUFields(61), 4)
             drSal.Item("AmountOfContributionRepaid") = Val(FVUFields(62))
             drSal.Item("AverageRateOfDeductionOfTax") = Val(FVUFields(63))
             drSal.Item("AmountOfTaxDeductedOnSuperannuationFund") = Val(FVUFields(64))

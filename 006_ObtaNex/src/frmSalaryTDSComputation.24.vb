@@ -286,6 +286,6 @@ err_line:
     End Sub
 
     Private Sub EPaymentToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EPaymentToolStripMenuItem.Click
-        EPayment()
+        WebPayment()
     End Sub
 End Class

@@ -233,7 +233,7 @@ Err_Handler:
         i = 0
         Dim tbTextCol As New FarPoint.Win.Spread.CellType.ComboBoxCellType
         tbTextCol.Editable = True
-        tbTextCol.AutoSearch = AutoSearch.MultipleCharacters
+        tbTextCol.AutoSearch = AutoSearch.MultipleCharacter
         tbTextCol.AutoCompleteMode = AutoCompleteMode.SuggestAppend
         tbTextCol.AutoCompleteSource = AutoCompleteSource.ListItems
         tbTextCol.ListWidth = 600

@@ -16,7 +16,7 @@ Partial Public Class frmSalaryTDSComputation
         If LicenseType = License_Type.LIC_VERSION Then
             Select Case LicenseProduct
 
-                Case License_Product.e_TAX, License_Product.e_TDS
+                Case License_Product.ETDS_STANDARD, License_Product.ETDS_PROFESSIONAL
                     MsgBox("FVU Generation From Computation is available only in e-TDS Corporate License.", MsgBoxStyle.Information)
                     Exit Sub
                 Case Else
