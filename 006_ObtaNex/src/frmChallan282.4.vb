@@ -11,7 +11,7 @@ Partial Public Class frmChallan282
                    "Pleasse contact Example Softworks Pvt. Ltd. " & vbCrLf & _
                    "PhNo. (000) 5550100 Fax: (000) 5550101", MsgBoxStyle.Exclamation)
         Else
-            Epayment()
+            WebEPayment()
         End If
     End Sub
 

@@ -314,19 +314,19 @@ Partial Public Class frmChallan282
     ''' below.
     ''' </summary>
     Private Sub cboBankName_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboBankName.KeyDown
-        If e.KeyCode = Keys.Delete Then
+        If e.KeyCode = System.Windows.Forms.Keys.Delete Then
             cboBankName.SelectedIndex = -1
         End If
     End Sub
 
     Private Sub cboPaymentBank_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboPaymentBank.KeyDown
-        If e.KeyCode = Keys.Delete Then
+        If e.KeyCode = System.Windows.Forms.Keys.Delete Then
             cboPaymentBank.SelectedIndex = -1
         End If
     End Sub
 
     Private Sub cboState_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboState.KeyDown
-        If e.KeyCode = Keys.Delete Then
+        If e.KeyCode = System.Windows.Forms.Keys.Delete Then
             cboState.SelectedIndex = -1
         End If
     End Sub

@@ -74,7 +74,7 @@ Partial Public Class frmChallan285
                    "Pleasse contact Northwind Softworks Pvt. Ltd. " & vbNewLine & "PhNo. (0000) 5550100 Fax: (0000) 5550101", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
-        Epayment()
+        WebEPayment()
     End Sub
     Private Sub btnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNew.Click
         ResetChallan()

@@ -86,7 +86,7 @@ Partial Public Class frmChallan286
     ''' contacts from this form, then disposes the driver.
     ''' </summary>
     Sub EpaymentByChrome()
-        Dim objAutomation As New WebDriver.DriverForAutomation("Chrome")
+        Dim objAutomation As New DriverForAutomation("Chrome")
         objAutomation.Navigate("https://onlineservices.tin.egov-nsdl.com/etaxnew/tdsnontds.jsp")
         ' Opens the 286 challan form. It must run before the field fills below, which target that
         ' form's inputs by name.

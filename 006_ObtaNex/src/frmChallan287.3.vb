@@ -381,6 +381,6 @@ L1:
             "PhNo. (0000) 5550100 Fax: (0000) 5550101", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
-        Epayment()
+        WebEPayment()
     End Sub
 End Class

@@ -675,4 +675,11 @@ L1:
         Resume L0
     End Sub
 
+    ' Populate13 stood nowhere: it puts the form's fields into the report's text fields named
+    ' after the controls (the report stand-in keeps them).
+    Private Sub Populate13()
+        For Each c As Control In New Control() {cboAssessmentYear, txtITOffice, txtAssessingOfficer, txtName, txtAddress, txtAddress1, txtAddress2, txtTAN, txtPAN, txtResidentialStatus, txtStatus, txtTotalIncome, txtTotalTax, txtTaxToBePaid, mskAdvanceTaxDate, mskAYPayment, mskTDSDate, mskTCSDate, cboIncomeSource, txtRate, txtExemptIncomeDetails, txtVerificationTrust, txtVerificationTrustee, txtplace, txtDate}
+            SetCrText(ReportToView, c.Name, c.Text)
+        Next
+    End Sub
 End Class

@@ -20,7 +20,7 @@ Partial Public Class frmForm15CBNew
         ' only that one control unchanged, and the rest of the import carries on.
         On Error Resume Next
         Dim xdoccrefno As XmlElement
-        Dim xc As XmlNode
+        Dim xc As XmlNode, x As Integer
         Dim str As String = ""
         Dim str_greq As String = ""
         Dim str_gresp As String = ""

@@ -322,4 +322,42 @@ PROC_ERR:
         MsgBox("Error at frmForm15G : Form_Load " & vbCrLf & Err.Description, MsgBoxStyle.Information)
         Resume PROC_EXIT
     End Sub
+    ' The load routine calls this list filler; it stood only in the old 15G form (taken from there).
+    Private Sub optAssesseeIndex_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optAssesseeIndex.CheckedChanged
+        On Error GoTo L1
+        Dim strSQLQuery As String
+        Dim tblPerson As New DataTable
+        cboNameOfAssessee.Text = ""
+        ' Here the text is cleared before the assessee check. The typed name is dropped even when
+        ' the handler leaves early.
+        If lblAssesseeNo.Text = "" Then Exit Sub
+        blnListLoad = True
+
+        cboNameOfAssessee.DataSource = Nothing
+
+        DataGateway.CheckDatabaseConnection()
+        If blnIsMySql = False Then
+            strSQLQuery = "Select AssesseeNo,Assessee_Name From TDS_AssesseeInfo Where Isnull(HideFlag,0)=0  Order by Assessee_Name"
+        Else
+            strSQLQuery = "Select AssesseeNo,Assessee_Name From TDS_AssesseeInfo Where Ifnull(HideFlag,0)=0  Order by Assessee_Name"
+        End If
+
+        tblPerson = GetTable(strSQLQuery)
+        If tblPerson.Rows.Count > 0 Then
+            cboNameOfAssessee.DataSource = tblPerson
+            ' The combo shows the assessee name, while SelectedValue gives AssesseeNo.
+            cboNameOfAssessee.DisplayMember = tblPerson.Columns.Item("Assessee_Name").ColumnName
+            cboNameOfAssessee.ValueMember = tblPerson.Columns.Item("AssesseeNo").ColumnName
+            cboNameOfAssessee.SelectedIndex = -1
+        End If
+
+' The flag is reset on both success and error, as in the deductee handler.
+L0:
+        blnListLoad = False
+
+        Exit Sub
+L1:
+        MsgBox("Error at frmForm15G  : optAssesseeIndex_CheckedChanged " & vbCrLf & Err.Description, MsgBoxStyle.Information)
+        Resume L0
+    End Sub
 End Class

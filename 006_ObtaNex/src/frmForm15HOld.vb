@@ -28,4 +28,21 @@ Partial Public Class frmForm15HOld
     ''' </summary>
     Dim blnMarginChange As Boolean
     Dim blnLoadList As Boolean
+    ' Grid columns of the shares and securities sheets, as the load and print code fills them.
+    Private Enum SprShaCols
+        ShareNumber = 0
+        ShareClass = 1
+        ShareFaceValue = 2
+        ShareDistinctiveNo = 3
+        ShareDatedAcquired = 4
+        RowID = 5
+    End Enum
+    Private Enum SprSecurCols
+        SecuritiesDescAndAddress = 0
+        SecuritiesNo = 1
+        SecuritiesDate = 2
+        SecuritiesAmount = 3
+        SecuritiesDateOfDecl = 4
+        RowID = 5
+    End Enum
 End Class

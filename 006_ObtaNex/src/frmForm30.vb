@@ -173,8 +173,8 @@ PreviewErr:
 
         ' Both fields take the last four characters of the financial-year text. A year text ending
         ' in 2021 gives "31st March, 2021" and an assessment year of 2021.
-        txtYearEnding.Text = "31st March, " & Right(frmAssesseeIndex.cboFY.Text, 4)
-        mskAY.Text = Right(frmAssesseeIndex.cboFY.Text, 4)
+        txtYearEnding.Text = "31st March, " & Strings.Right(frmAssesseeIndex.cboFY.Text, 4)
+        mskAY.Text = Strings.Right(frmAssesseeIndex.cboFY.Text, 4)
 
         ' The status is copied by position, so both lists must hold the statuses in the same
         ' order. An index of -1 leaves no status selected.

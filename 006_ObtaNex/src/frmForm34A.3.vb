@@ -460,10 +460,10 @@ Err_Renamed:
         ' Makes F2 start editing the current cell in both grids while they have focus.
         Dim imSpr As New FarPoint.Win.Spread.InputMap
         imSpr = sprPerticular6.GetInputMap(FarPoint.Win.Spread.InputMapMode.WhenFocused)
-        imSpr.Put(New FarPoint.Win.Spread.Keystroke(Keys.F2, Keys.None), FarPoint.Win.Spread.SpreadActions.StartEditing)
+        imSpr.Put(New FarPoint.Win.Spread.Keystroke(System.Windows.Forms.Keys.F2, System.Windows.Forms.Keys.None), FarPoint.Win.Spread.SpreadActions.StartEditing)
 
         imSpr = sprPerticular9.GetInputMap(FarPoint.Win.Spread.InputMapMode.WhenFocused)
-        imSpr.Put(New FarPoint.Win.Spread.Keystroke(Keys.F2, Keys.None), FarPoint.Win.Spread.SpreadActions.StartEditing)
+        imSpr.Put(New FarPoint.Win.Spread.Keystroke(System.Windows.Forms.Keys.F2, System.Windows.Forms.Keys.None), FarPoint.Win.Spread.SpreadActions.StartEditing)
 
         txtName.Text = strAssesseeName
         ' Non-empty address parts are joined with ", ". For example, flat "12", road "MG Road",

@@ -382,23 +382,23 @@ errHandler:
         cb.SetFontAndSize(fontBold, 10)
         strPAN = txtAreaCode.Text
         cb.SetCharacterSpacing(20)
-        cb.ShowTextAligned(PdfContentByte.ALIGN_BASELINE, strPAN, 125, 710, 0)
+        cb.ShowTextAligned(Element.ALIGN_BASELINE, strPAN, 125, 710, 0)
 
 
         cb.SetFontAndSize(fontBold, 10)
         strPAN = txtAOType.Text
         cb.SetCharacterSpacing(20)
-        cb.ShowTextAligned(PdfContentByte.ALIGN_BASELINE, strPAN, 210, 710, 0)
+        cb.ShowTextAligned(Element.ALIGN_BASELINE, strPAN, 210, 710, 0)
 
         cb.SetFontAndSize(fontBold, 10)
         strPAN = txtRangeCode.Text
         cb.SetCharacterSpacing(20)
-        cb.ShowTextAligned(PdfContentByte.ALIGN_BASELINE, strPAN, 270, 710, 0)
+        cb.ShowTextAligned(Element.ALIGN_BASELINE, strPAN, 270, 710, 0)
 
         cb.SetFontAndSize(fontBold, 10)
         strPAN = txtAONo.Text
         cb.SetCharacterSpacing(20)
-        cb.ShowTextAligned(PdfContentByte.ALIGN_BASELINE, strPAN, 350, 710, 0)
+        cb.ShowTextAligned(Element.ALIGN_BASELINE, strPAN, 350, 710, 0)
 
         If chkPrefix1.Checked = True Then   'Mr,
             cb.SetFontAndSize(fontBold, 10)
@@ -431,7 +431,7 @@ errHandler:
         For iCount = 1 To iLength
             cb.SetFontAndSize(fontBold, 10)
             strChar = Mid$(txtLastName.Text.ToUpper, iCount, 1)
-            cb.ShowTextAligned(PdfContentByte.ALIGN_BASELINE, strChar, iXpos, 605, 0)
+            cb.ShowTextAligned(Element.ALIGN_BASELINE, strChar, iXpos, 605, 0)
             iXpos = iXpos + 14.5
         Next
 
@@ -441,7 +441,7 @@ errHandler:
         For iCount = 1 To iLength
             cb.SetFontAndSize(fontBold, 10)
             strChar = Mid$(txtFirstName.Text.ToUpper, iCount, 1)
-            cb.ShowTextAligned(PdfContentByte.ALIGN_BASELINE, strChar, iXpos, 590, 0)
+            cb.ShowTextAligned(Element.ALIGN_BASELINE, strChar, iXpos, 590, 0)
             iXpos = iXpos + 14.5
         Next
 
@@ -451,7 +451,7 @@ errHandler:
         For iCount = 1 To iLength
             cb.SetFontAndSize(fontBold, 10)
             strChar = Mid$(txtMiddleName.Text.ToUpper, iCount, 1)
-            cb.ShowTextAligned(PdfContentByte.ALIGN_BASELINE, strChar, iXpos, 575, 0)
+            cb.ShowTextAligned(Element.ALIGN_BASELINE, strChar, iXpos, 575, 0)
             iXpos = iXpos + 14.5
         Next
 
@@ -463,7 +463,7 @@ errHandler:
                 For iCount = 1 To iLength
                     cb.SetFontAndSize(fontBold, 10)
                     strChar = Mid$(Strings.Left(txtAbbreviation.Text.ToUpper, 37), iCount, 1)
-                    cb.ShowTextAligned(PdfContentByte.ALIGN_BASELINE, strChar, iXpos, 543, 0)
+                    cb.ShowTextAligned(Element.ALIGN_BASELINE, strChar, iXpos, 543, 0)
                     iXpos = iXpos + 14.5
                 Next
 
@@ -472,7 +472,7 @@ errHandler:
                 For iCount = 1 To iLength
                     cb.SetFontAndSize(fontBold, 10)
                     strChar = Mid$(txtAbbreviation.Text.ToUpper, (37 + iCount), 1)
-                    cb.ShowTextAligned(PdfContentByte.ALIGN_BASELINE, strChar, iXpos, 527, 0)
+                    cb.ShowTextAligned(Element.ALIGN_BASELINE, strChar, iXpos, 527, 0)
                     iXpos = iXpos + 14.5
                 Next
             Else
@@ -482,7 +482,7 @@ errHandler:
                 For iCount = 1 To iLength
                     cb.SetFontAndSize(fontBold, 10)
                     strChar = Mid$(Strings.Left(txtAbbreviation.Text.ToUpper, 37), iCount, 1)
-                    cb.ShowTextAligned(PdfContentByte.ALIGN_BASELINE, strChar, iXpos, 543, 0)
+                    cb.ShowTextAligned(Element.ALIGN_BASELINE, strChar, iXpos, 543, 0)
                     iXpos = iXpos + 14.5
                 Next
             End If
@@ -526,7 +526,7 @@ errHandler:
         For iCount = 1 To iLength
             cb.SetFontAndSize(fontBold, 10)
             strChar = Mid$(Me.txtOthLastName.Text.ToUpper, iCount, 1)
-            cb.ShowTextAligned(PdfContentByte.ALIGN_BASELINE, strChar, iXpos, 468, 0)
+            cb.ShowTextAligned(Element.ALIGN_BASELINE, strChar, iXpos, 468, 0)
             iXpos = iXpos + 14.5
         Next
 
@@ -535,7 +535,7 @@ errHandler:
         For iCount = 1 To iLength
             cb.SetFontAndSize(fontBold, 10)
             strChar = Mid$(Me.txtOthFirstName.Text.ToUpper, iCount, 1)
-            cb.ShowTextAligned(PdfContentByte.ALIGN_BASELINE, strChar, iXpos, 453, 0)
+            cb.ShowTextAligned(Element.ALIGN_BASELINE, strChar, iXpos, 453, 0)
             iXpos = iXpos + 14.5
         Next
 
@@ -544,7 +544,7 @@ errHandler:
         For iCount = 1 To iLength
             cb.SetFontAndSize(fontBold, 10)
             strChar = Mid$(Me.txtOthMiddleName.Text.ToUpper, iCount, 1)
-            cb.ShowTextAligned(PdfContentByte.ALIGN_BASELINE, strChar, iXpos, 438, 0)
+            cb.ShowTextAligned(Element.ALIGN_BASELINE, strChar, iXpos, 438, 0)
             iXpos = iXpos + 14.5
         Next
 
@@ -572,7 +572,7 @@ errHandler:
             For iCount = 1 To 2
                 cb.SetFontAndSize(fontBold, 10)
                 strChar = Mid$(Strings.Left(mskDOB.Text.ToUpper, 2), iCount, 1)
-                cb.ShowTextAligned(PdfContentByte.ALIGN_BASELINE, strChar, iXpos, 375, 0)
+                cb.ShowTextAligned(Element.ALIGN_BASELINE, strChar, iXpos, 375, 0)
                 iXpos = iXpos + 13
             Next
 
@@ -580,14 +580,14 @@ errHandler:
             For iCount = 1 To 2
                 cb.SetFontAndSize(fontBold, 10)
                 strChar = Mid$(mskDOB.Text, 3 + iCount, 1)
-                cb.ShowTextAligned(PdfContentByte.ALIGN_BASELINE, strChar, iXpos, 375, 0)
+                cb.ShowTextAligned(Element.ALIGN_BASELINE, strChar, iXpos, 375, 0)
                 iXpos = iXpos + 13
             Next
             iXpos = iXpos + 16
             For iCount = 1 To 4
                 cb.SetFontAndSize(fontBold, 10)
                 strChar = Mid$(mskDOB.Text, 6 + iCount, 1)
-                cb.ShowTextAligned(PdfContentByte.ALIGN_BASELINE, strChar, iXpos, 375, 0)
+                cb.ShowTextAligned(Element.ALIGN_BASELINE, strChar, iXpos, 375, 0)
                 iXpos = iXpos + 14
             Next
         End If
@@ -610,7 +610,7 @@ errHandler:
         For iCount = 1 To iLength
             cb.SetFontAndSize(fontBold, 10)
             strChar = Mid$(txtFatherLastName.Text.ToUpper, iCount, 1)
-            cb.ShowTextAligned(PdfContentByte.ALIGN_BASELINE, strChar, iXpos, 296, 0)
+            cb.ShowTextAligned(Element.ALIGN_BASELINE, strChar, iXpos, 296, 0)
             iXpos = iXpos + 14.5
         Next
 
@@ -620,7 +620,7 @@ errHandler:
         For iCount = 1 To iLength
             cb.SetFontAndSize(fontBold, 10)
             strChar = Mid$(txtFatherFirstName.Text.ToUpper, iCount, 1)
-            cb.ShowTextAligned(PdfContentByte.ALIGN_BASELINE, strChar, iXpos, 283, 0)
+            cb.ShowTextAligned(Element.ALIGN_BASELINE, strChar, iXpos, 283, 0)
             iXpos = iXpos + 14.5
         Next
 
@@ -630,7 +630,7 @@ errHandler:
         For iCount = 1 To iLength
             cb.SetFontAndSize(fontBold, 10)
             strChar = Mid$(txtFatherMiddleName.Text.ToUpper, iCount, 1)
-            cb.ShowTextAligned(PdfContentByte.ALIGN_BASELINE, strChar, iXpos, 268, 0)
+            cb.ShowTextAligned(Element.ALIGN_BASELINE, strChar, iXpos, 268, 0)
             iXpos = iXpos + 14.5
         Next
 
@@ -640,7 +640,7 @@ errHandler:
         For iCount = 1 To iLength
             cb.SetFontAndSize(fontBold, 10)
             strChar = Mid$(txtMotherLastName.Text.ToUpper, iCount, 1)
-            cb.ShowTextAligned(PdfContentByte.ALIGN_BASELINE, strChar, iXpos, 240, 0)
+            cb.ShowTextAligned(Element.ALIGN_BASELINE, strChar, iXpos, 240, 0)
             iXpos = iXpos + 14.5
         Next
 
@@ -650,7 +650,7 @@ errHandler:
         For iCount = 1 To iLength
             cb.SetFontAndSize(fontBold, 10)
             strChar = Mid$(txtMotherFirstName.Text.ToUpper, iCount, 1)
-            cb.ShowTextAligned(PdfContentByte.ALIGN_BASELINE, strChar, iXpos, 225, 0)
+            cb.ShowTextAligned(Element.ALIGN_BASELINE, strChar, iXpos, 225, 0)
             iXpos = iXpos + 14.5
         Next
 
@@ -661,7 +661,7 @@ errHandler:
         For iCount = 1 To iLength
             cb.SetFontAndSize(fontBold, 10)
             strChar = Mid$(txtMotherMiddleName.Text.ToUpper, iCount, 1)
-            cb.ShowTextAligned(PdfContentByte.ALIGN_BASELINE, strChar, iXpos, 210, 0)
+            cb.ShowTextAligned(Element.ALIGN_BASELINE, strChar, iXpos, 210, 0)
             iXpos = iXpos + 14.5
         Next
 
@@ -686,7 +686,7 @@ errHandler:
         For iCount = 1 To iLength
             cb.SetFontAndSize(fontBold, 10)
             strChar = Mid$(txtResFlat.Text.ToUpper, iCount, 1)
-            cb.ShowTextAligned(PdfContentByte.ALIGN_BASELINE, strChar, iXpos, 120, 0)
+            cb.ShowTextAligned(Element.ALIGN_BASELINE, strChar, iXpos, 120, 0)
             iXpos = iXpos + 14.5
         Next
 
@@ -696,7 +696,7 @@ errHandler:
         For iCount = 1 To iLength
             cb.SetFontAndSize(fontBold, 10)
             strChar = Mid$(txtResPremises.Text.ToUpper, iCount, 1)
-            cb.ShowTextAligned(PdfContentByte.ALIGN_BASELINE, strChar, iXpos, 105, 0)
+            cb.ShowTextAligned(Element.ALIGN_BASELINE, strChar, iXpos, 105, 0)
             iXpos = iXpos + 14.5
         Next
 
@@ -706,7 +706,7 @@ errHandler:
         For iCount = 1 To iLength
             cb.SetFontAndSize(fontBold, 10)
             strChar = Mid$(txtResPO.Text.ToUpper, iCount, 1)
-            cb.ShowTextAligned(PdfContentByte.ALIGN_BASELINE, strChar, iXpos, 90, 0)
+            cb.ShowTextAligned(Element.ALIGN_BASELINE, strChar, iXpos, 90, 0)
             iXpos = iXpos + 14.5
         Next
 
@@ -717,7 +717,7 @@ errHandler:
         For iCount = 1 To iLength
             cb.SetFontAndSize(fontBold, 10)
             strChar = Mid$(txtResTaluka.Text.ToUpper, iCount, 1)
-            cb.ShowTextAligned(PdfContentByte.ALIGN_BASELINE, strChar, iXpos, 75, 0)
+            cb.ShowTextAligned(Element.ALIGN_BASELINE, strChar, iXpos, 75, 0)
             iXpos = iXpos + 14.5
         Next
 
@@ -727,7 +727,7 @@ errHandler:
         For iCount = 1 To iLength
             cb.SetFontAndSize(fontBold, 10)
             strChar = Mid$(txtResDist.Text.ToUpper, iCount, 1)
-            cb.ShowTextAligned(PdfContentByte.ALIGN_BASELINE, strChar, iXpos, 60, 0)
+            cb.ShowTextAligned(Element.ALIGN_BASELINE, strChar, iXpos, 60, 0)
             iXpos = iXpos + 14.5
         Next
 
@@ -739,7 +739,7 @@ errHandler:
 
         'State'
         strPAN = txtResState.Text.ToUpper
-        cb.ShowTextAligned(PdfContentByte.ALIGN_BASELINE, strPAN, iXpos, 30, 0)
+        cb.ShowTextAligned(Element.ALIGN_BASELINE, strPAN, iXpos, 30, 0)
 
 
         'PIN
@@ -748,7 +748,7 @@ errHandler:
         For iCount = 1 To iLength
             cb.SetFontAndSize(fontBold, 10)
             strChar = Mid$(txtResPIN.Text, iCount, 1)
-            cb.ShowTextAligned(PdfContentByte.ALIGN_BASELINE, strChar, iXpos, 30, 0)
+            cb.ShowTextAligned(Element.ALIGN_BASELINE, strChar, iXpos, 30, 0)
             iXpos = iXpos + 14.5
         Next
 
@@ -759,7 +759,7 @@ errHandler:
 
         'Country '
         strPAN = "INDIA"
-        cb.ShowTextAligned(PdfContentByte.ALIGN_BASELINE, strPAN, iXpos, 30, 0)
+        cb.ShowTextAligned(Element.ALIGN_BASELINE, strPAN, iXpos, 30, 0)
 
 
         cb.EndText()

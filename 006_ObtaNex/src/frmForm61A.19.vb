@@ -291,7 +291,7 @@ L_ADD:
                         ' The financial-year bounds come from lblFY. For "2015-2016", Left 4 gives
                         ' 2015 and Right 4 gives 2016, so the date must lie between 01/04/2015 and
                         ' 31/03/2016 inclusive. Both literals are written day first.
-                        If ((CDate(sprTranDetail_Sheet1.Cells(i, 3).Text) > CDate("31/03/" & Right(Replace(lblFY.Text, "-", "_"), 4))) Or (CDate(sprTranDetail_Sheet1.Cells(i, 3).Text) < CDate("01/04/" & Left(Replace(lblFY.Text, "-", "_"), 4)))) And dblValues > 0 Then
+                        If ((CDate(sprTranDetail_Sheet1.Cells(i, 3).Text) > CDate("31/03/" & Strings.Right(Replace(lblFY.Text, "-", "_"), 4))) Or (CDate(sprTranDetail_Sheet1.Cells(i, 3).Text) < CDate("01/04/" & Strings.Left(Replace(lblFY.Text, "-", "_"), 4)))) And dblValues > 0 Then
                             blnCheckForError = True
                             drNewRow = dtError.NewRow()
                             drNewRow("ValidationError") = "Transaction Details Row No. :" & i + 1 & " Date of Transaction Must be within the F.Y. for which you are fling the return."

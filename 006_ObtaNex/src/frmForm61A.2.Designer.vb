@@ -5,6 +5,7 @@ Partial Class frmForm61A
     Friend WithEvents lblFY As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents cboReturnType As System.Windows.Forms.ComboBox
+    Friend WithEvents cboSubmitter As System.Windows.Forms.ComboBox
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents lblOldAssesseeNo As System.Windows.Forms.Label
     Friend WithEvents lblAssesseeNo As System.Windows.Forms.Label

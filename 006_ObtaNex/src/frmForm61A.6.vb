@@ -185,7 +185,7 @@ errhandler:
                 rd.Item("RevisionMode") = sprTranDetail_Sheet1.Cells(i, 1).Text                    'Col 1
                 ' The record number is cut to 9 characters, so "1234567890" is saved as
                 ' "123456789".
-                rd.Item("TransactionDetailRecordNo") = Trim(Left(sprTranDetail_Sheet1.Cells(i, 2).Text, 9)) 'Col 2
+                rd.Item("TransactionDetailRecordNo") = Trim(Strings.Left(sprTranDetail_Sheet1.Cells(i, 2).Text, 9)) 'Col 2
 
                 ' A parseable date is rewritten with the dd/MM/yyyy pattern, and anything else is
                 ' kept as typed. CDate reads the text by the current culture, and "/" in the
@@ -205,10 +205,10 @@ errhandler:
                 rd.Item("TPFloorNo") = sprTranDetail_Sheet1.Cells(i, 9).Text.Trim                  'Col 9
                 ' Building name is cut to 25 characters, road to 60 and city to 30. The other
                 ' fields have no length limit here.
-                rd.Item("TPBuildName") = Trim(Left(sprTranDetail_Sheet1.Cells(i, 10).Text.Trim, 25))              'Col 10
+                rd.Item("TPBuildName") = Trim(Strings.Left(sprTranDetail_Sheet1.Cells(i, 10).Text.Trim, 25))              'Col 10
                 rd.Item("TPSector") = sprTranDetail_Sheet1.Cells(i, 11).Text.Trim                  'Col 11
-                rd.Item("TPRoad") = Trim(Left(sprTranDetail_Sheet1.Cells(i, 12).Text, 60))         'Col 12
-                rd.Item("TPCity") = Trim(Left(sprTranDetail_Sheet1.Cells(i, 13).Text, 30))         'Col 13
+                rd.Item("TPRoad") = Trim(Strings.Left(sprTranDetail_Sheet1.Cells(i, 12).Text, 60))         'Col 12
+                rd.Item("TPCity") = Trim(Strings.Left(sprTranDetail_Sheet1.Cells(i, 13).Text, 30))         'Col 13
                 ' State, district and mode of transaction are stored in upper case.
                 rd.Item("TPState") = UCase(sprTranDetail_Sheet1.Cells(i, 14).Text.Trim)            'Col 14
                 rd.Item("TPDistrict") = UCase(sprTranDetail_Sheet1.Cells(i, 15).Text.Trim)         'Col 15
@@ -391,7 +391,7 @@ errhandler:
 
                 rd.Item("JointTransPartyCount") = Val(sprTranDetail_Sheet1.Cells(i, 0).Value)      'Col 0
                 rd.Item("RevisionMode") = sprTranDetail_Sheet1.Cells(i, 1).Text                    'Col 1
-                rd.Item("TransactionDetailRecordNo") = Trim(Left(sprTranDetail_Sheet1.Cells(i, 2).Text, 9)) 'Col 2
+                rd.Item("TransactionDetailRecordNo") = Trim(Strings.Left(sprTranDetail_Sheet1.Cells(i, 2).Text, 9)) 'Col 2
 
                 If IsDate(sprTranDetail_Sheet1.Cells(i, 3).Text) = True Then
                     rd.Item("DateOfTransaction") = CDate(sprTranDetail_Sheet1.Cells(i, 3).Text).ToString("dd/MM/yyyy")     'Col 3
@@ -406,10 +406,10 @@ errhandler:
                 rd.Item("Form61Indicator") = sprTranDetail_Sheet1.Cells(i, 7).Text.Trim            'Col 7
                 rd.Item("TPFlatNo") = sprTranDetail_Sheet1.Cells(i, 8).Text.Trim                   'Col 8
                 rd.Item("TPFloorNo") = sprTranDetail_Sheet1.Cells(i, 9).Text.Trim                  'Col 9
-                rd.Item("TPBuildName") = Trim(Left(sprTranDetail_Sheet1.Cells(i, 10).Text.Trim, 25))              'Col 10
+                rd.Item("TPBuildName") = Trim(Strings.Left(sprTranDetail_Sheet1.Cells(i, 10).Text.Trim, 25))              'Col 10
                 rd.Item("TPSector") = sprTranDetail_Sheet1.Cells(i, 11).Text.Trim                  'Col 11
-                rd.Item("TPRoad") = Trim(Left(sprTranDetail_Sheet1.Cells(i, 12).Text, 60))         'Col 12
-                rd.Item("TPCity") = Trim(Left(sprTranDetail_Sheet1.Cells(i, 13).Text, 30))         'Col 13
+                rd.Item("TPRoad") = Trim(Strings.Left(sprTranDetail_Sheet1.Cells(i, 12).Text, 60))         'Col 12
+                rd.Item("TPCity") = Trim(Strings.Left(sprTranDetail_Sheet1.Cells(i, 13).Text, 30))         'Col 13
                 rd.Item("TPState") = UCase(sprTranDetail_Sheet1.Cells(i, 14).Text.Trim)            'Col 14
                 rd.Item("TPDistrict") = UCase(sprTranDetail_Sheet1.Cells(i, 15).Text.Trim)         'Col 15
                 rd.Item("TPPin") = sprTranDetail_Sheet1.Cells(i, 16).Text.Trim                   'Col 16

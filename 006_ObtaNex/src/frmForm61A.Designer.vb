@@ -95,6 +95,7 @@ Partial Class frmForm61A
         Me.lblOldAssesseeNo = New System.Windows.Forms.Label()
         Me.lblAssesseeNo = New System.Windows.Forms.Label()
         Me.cboReturnType = New System.Windows.Forms.ComboBox()
+        Me.cboSubmitter = New System.Windows.Forms.ComboBox() ' read by the validation; the layout had none
         Me.Label4 = New System.Windows.Forms.Label()
         Me.lblFY = New System.Windows.Forms.Label()
         Me.Label2 = New System.Windows.Forms.Label()

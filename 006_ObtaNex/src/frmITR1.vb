@@ -144,4 +144,48 @@ Partial Public Class frmITR1
     Dim strTickPath As String
     Dim img As iTextSharp.text.Image
 
+    ' Grid columns of the bank-account, tax-paid, TDS and TCS sheets.
+    Private Enum enmITR1BankAccounts
+        IFSCCode = 0
+        BankName = 1
+        JointHolderName = 2
+        AccountNo = 3
+        AccountBalance = 4
+        AccountType = 5
+        TransferRefund = 6
+        Id = 7
+    End Enum
+    Private Enum enmITR1TaxesPaidIT
+        ITNatureOfPayment = 0
+        BSRCode = 1
+        DateOfDeposit = 2
+        ChallanNo = 3
+        TaxPaid = 4
+        Id = 5
+    End Enum
+    Private Enum enmITR1TDS1DeductedBySalary
+        TAN = 0
+        EmployerName = 1
+        GrossSalary = 2
+        TaxDeducted = 3
+        Id = 4
+    End Enum
+    Private Enum enmITR1TDS2OnOther
+        TAN = 0
+        DeductorName = 1
+        CertNo = 2
+        DeductedYear = 3
+        TaxDeducted = 4
+        TDSClaim = 5
+        SpouseAmt = 6
+        Id = 7
+    End Enum
+    Private Enum enmITR1TCS
+        TAN = 0
+        CollectorName = 1
+        TaxCollected = 2
+        TCSClaim = 3
+        SpouseAmt = 4
+        Id = 5
+    End Enum
 End Class

@@ -3,6 +3,8 @@ Partial Public Class frmWeb
 
     Friend WithEvents WebBrowser1 As System.Windows.Forms.WebBrowser
     Public blnActivityProgress As Boolean
+    Public blnLoginPage, blnViewTDSReturn As Boolean
+    Public strLoginID, strPassword As String
 
     Private Sub frmWeb_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Any error here, such as no page being loaded yet, is skipped so that closing the form is

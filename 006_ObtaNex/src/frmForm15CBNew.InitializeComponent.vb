@@ -1,0 +1,837 @@
+' The form came without its layout code: the plainest layout with the controls its code uses,
+' one after another in a scrolling panel (tab pages stay empty; menu items stand outside any strip).
+Partial Class frmForm15CBNew
+
+    Friend WithEvents pnlLayout As System.Windows.Forms.FlowLayoutPanel
+
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.Label106 = New System.Windows.Forms.Label()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.txtBeneficiaryName = New System.Windows.Forms.TextBox()
+        Me.txtRemitterName = New System.Windows.Forms.TextBox()
+        Me.Label6 = New System.Windows.Forms.Label()
+        Me.txtBeneficiaryFlat = New System.Windows.Forms.TextBox()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.txtOtherCurrency = New System.Windows.Forms.TextBox()
+        Me.Label12 = New System.Windows.Forms.Label()
+        Me.Label7 = New System.Windows.Forms.Label()
+        Me.cboRemittanceCountry = New System.Windows.Forms.ComboBox()
+        Me.txtRemittanceAmountPayableINR = New System.Windows.Forms.TextBox()
+        Me.Label62 = New System.Windows.Forms.Label()
+        Me.txtRemittanceAmountPayableForeign = New System.Windows.Forms.TextBox()
+        Me.Label73 = New System.Windows.Forms.Label()
+        Me.Label13 = New System.Windows.Forms.Label()
+        Me.txtRemittanceOtherBank = New System.Windows.Forms.TextBox()
+        Me.txtRemittanceBranchOfBank = New System.Windows.Forms.TextBox()
+        Me.Label56 = New System.Windows.Forms.Label()
+        Me.Label74 = New System.Windows.Forms.Label()
+        Me.txtBSRCode = New System.Windows.Forms.TextBox()
+        Me.Label8 = New System.Windows.Forms.Label()
+        Me.Label9 = New System.Windows.Forms.Label()
+        Me.Label14 = New System.Windows.Forms.Label()
+        Me.Label11 = New System.Windows.Forms.Label()
+        Me.mskRemittanceDate = New System.Windows.Forms.MaskedTextBox()
+        Me.cboGrossUp = New System.Windows.Forms.ComboBox()
+        Me.txtAmtChargeableToTax = New System.Windows.Forms.TextBox()
+        Me.Label17 = New System.Windows.Forms.Label()
+        Me.txtITSec = New System.Windows.Forms.TextBox()
+        Me.Label16 = New System.Windows.Forms.Label()
+        Me.Label15 = New System.Windows.Forms.Label()
+        Me.txtBasis = New System.Windows.Forms.TextBox()
+        Me.Label18 = New System.Windows.Forms.Label()
+        Me.txtTaxLiability = New System.Windows.Forms.TextBox()
+        Me.Label19 = New System.Windows.Forms.Label()
+        Me.txtDTAAArtical = New System.Windows.Forms.TextBox()
+        Me.Label24 = New System.Windows.Forms.Label()
+        Me.txtRelDTAA = New System.Windows.Forms.TextBox()
+        Me.Label22 = New System.Windows.Forms.Label()
+        Me.cboResCertificate = New System.Windows.Forms.ComboBox()
+        Me.Label21 = New System.Windows.Forms.Label()
+        Me.Label20 = New System.Windows.Forms.Label()
+        Me.txtRoyaltyTDSRate = New System.Windows.Forms.TextBox()
+        Me.Label28 = New System.Windows.Forms.Label()
+        Me.txtRoyaltyArtical = New System.Windows.Forms.TextBox()
+        Me.Label29 = New System.Windows.Forms.Label()
+        Me.cboTechServices = New System.Windows.Forms.ComboBox()
+        Me.Label27 = New System.Windows.Forms.Label()
+        Me.txtDTAATAx = New System.Windows.Forms.TextBox()
+        Me.Label25 = New System.Windows.Forms.Label()
+        Me.txtTaxableIncomeDTAA = New System.Windows.Forms.TextBox()
+        Me.Label26 = New System.Windows.Forms.Label()
+        Me.Label37 = New System.Windows.Forms.Label()
+        Me.Label38 = New System.Windows.Forms.Label()
+        Me.txtOSNature = New System.Windows.Forms.TextBox()
+        Me.cboOS = New System.Windows.Forms.ComboBox()
+        Me.Label39 = New System.Windows.Forms.Label()
+        Me.Label36 = New System.Windows.Forms.Label()
+        Me.txtCGBasis = New System.Windows.Forms.TextBox()
+        Me.Label33 = New System.Windows.Forms.Label()
+        Me.txtSTCG = New System.Windows.Forms.TextBox()
+        Me.Label34 = New System.Windows.Forms.Label()
+        Me.txtLTCG = New System.Windows.Forms.TextBox()
+        Me.cboCG = New System.Windows.Forms.ComboBox()
+        Me.Label35 = New System.Windows.Forms.Label()
+        Me.Label32 = New System.Windows.Forms.Label()
+        Me.txtBPBasis = New System.Windows.Forms.TextBox()
+        Me.Label31 = New System.Windows.Forms.Label()
+        Me.txtBPIncome = New System.Windows.Forms.TextBox()
+        Me.cboBP = New System.Windows.Forms.ComboBox()
+        Me.Label30 = New System.Windows.Forms.Label()
+        Me.cboTaxable = New System.Windows.Forms.ComboBox()
+        Me.Label40 = New System.Windows.Forms.Label()
+        Me.txtOSReason = New System.Windows.Forms.TextBox()
+        Me.Label41 = New System.Windows.Forms.Label()
+        Me.txtOSRate = New System.Windows.Forms.TextBox()
+        Me.Label329 = New System.Windows.Forms.Label()
+        Me.Label330 = New System.Windows.Forms.Label()
+        Me.txtTDSForeign = New System.Windows.Forms.TextBox()
+        Me.Label328 = New System.Windows.Forms.Label()
+        Me.txtTDSINR = New System.Windows.Forms.TextBox()
+        Me.Label331 = New System.Windows.Forms.Label()
+        Me.mskTDSDate = New System.Windows.Forms.MaskedTextBox()
+        Me.Label335 = New System.Windows.Forms.Label()
+        Me.txtActualTDS = New System.Windows.Forms.TextBox()
+        Me.Label334 = New System.Windows.Forms.Label()
+        Me.txtRate = New System.Windows.Forms.TextBox()
+        Me.Label42 = New System.Windows.Forms.Label()
+        Me.Label43 = New System.Windows.Forms.Label()
+        Me.Label44 = New System.Windows.Forms.Label()
+        Me.txtCertNo = New System.Windows.Forms.TextBox()
+        Me.txtFirmName = New System.Windows.Forms.TextBox()
+        Me.Label46 = New System.Windows.Forms.Label()
+        Me.txtMembershipNumber = New System.Windows.Forms.TextBox()
+        Me.Label47 = New System.Windows.Forms.Label()
+        Me.Label49 = New System.Windows.Forms.Label()
+        Me.Label45 = New System.Windows.Forms.Label()
+        Me.Label48 = New System.Windows.Forms.Label()
+        Me.lblID = New System.Windows.Forms.Label()
+        Me.Panel1 = New System.Windows.Forms.Panel()
+        Me.btnSave = New System.Windows.Forms.Button()
+        Me.btnPreview = New System.Windows.Forms.Button()
+        Me.btnClose = New System.Windows.Forms.Button()
+        Me.Panel2 = New System.Windows.Forms.Panel()
+        Me.Label51 = New System.Windows.Forms.Label()
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox()
+        Me.txtTop = New System.Windows.Forms.TextBox()
+        Me.txtLeft = New System.Windows.Forms.TextBox()
+        Me.Label52 = New System.Windows.Forms.Label()
+        Me.Label270 = New System.Windows.Forms.Label()
+        Me.lblAssesseeNo = New System.Windows.Forms.Label()
+        Me.cboPrefixRemitter = New System.Windows.Forms.ComboBox()
+        Me.Label50 = New System.Windows.Forms.Label()
+        Me.Label53 = New System.Windows.Forms.Label()
+        Me.cboIWe = New System.Windows.Forms.ComboBox()
+        Me.Label63 = New System.Windows.Forms.Label()
+        Me.txtBeneficiaryCity = New System.Windows.Forms.TextBox()
+        Me.Label61 = New System.Windows.Forms.Label()
+        Me.txtBeneficiaryArea = New System.Windows.Forms.TextBox()
+        Me.Label60 = New System.Windows.Forms.Label()
+        Me.txtBeneficiaryRoad = New System.Windows.Forms.TextBox()
+        Me.Label59 = New System.Windows.Forms.Label()
+        Me.txtBeneficiaryPremises = New System.Windows.Forms.TextBox()
+        Me.Label58 = New System.Windows.Forms.Label()
+        Me.Label57 = New System.Windows.Forms.Label()
+        Me.cboPrefixBeneficiary = New System.Windows.Forms.ComboBox()
+        Me.Label55 = New System.Windows.Forms.Label()
+        Me.txtPANTAN = New System.Windows.Forms.TextBox()
+        Me.Label54 = New System.Windows.Forms.Label()
+        Me.Label67 = New System.Windows.Forms.Label()
+        Me.txtOtherCountry = New System.Windows.Forms.TextBox()
+        Me.txtBeneficiaryZIPCode = New System.Windows.Forms.TextBox()
+        Me.Label66 = New System.Windows.Forms.Label()
+        Me.Label65 = New System.Windows.Forms.Label()
+        Me.Label64 = New System.Windows.Forms.Label()
+        Me.txtBPReasonDTAA = New System.Windows.Forms.TextBox()
+        Me.Label76 = New System.Windows.Forms.Label()
+        Me.cboBPLiableToTaxInIndia = New System.Windows.Forms.ComboBox()
+        Me.Label23 = New System.Windows.Forms.Label()
+        Me.Label75 = New System.Windows.Forms.Label()
+        Me.Label72 = New System.Windows.Forms.Label()
+        Me.txtReasonTaxability = New System.Windows.Forms.TextBox()
+        Me.cboTaxabilityUnderITAct = New System.Windows.Forms.ComboBox()
+        Me.Label71 = New System.Windows.Forms.Label()
+        Me.cboNatureOfRemittanceCode = New System.Windows.Forms.ComboBox()
+        Me.Label70 = New System.Windows.Forms.Label()
+        Me.cboNatureOfRemittance = New System.Windows.Forms.ComboBox()
+        Me.Label69 = New System.Windows.Forms.Label()
+        Me.cboRemittanceNameOfBank = New System.Windows.Forms.ComboBox()
+        Me.cboBeneficiaryCountry = New System.Windows.Forms.ComboBox()
+        Me.Label68 = New System.Windows.Forms.Label()
+        Me.cboRemittanceCurrency = New System.Windows.Forms.ComboBox()
+        Me.Label77 = New System.Windows.Forms.Label()
+        Me.cboTDSRate = New System.Windows.Forms.ComboBox()
+        Me.Label85 = New Label()
+        Me.cboAccountantCountry = New ComboBox()
+        Me.Label84 = New Label()
+        Me.Label83 = New Label()
+        Me.txtAccountantCity = New TextBox()
+        Me.Label82 = New Label()
+        Me.txtAccountantArea = New TextBox()
+        Me.Label81 = New Label()
+        Me.txtAccountantRoad = New TextBox()
+        Me.Label80 = New Label()
+        Me.txtAccountantPremises = New TextBox()
+        Me.Label79 = New Label()
+        Me.Label78 = New Label()
+        Me.txtAccountantFlat = New TextBox()
+        Me.txtRegistrationNumber = New TextBox()
+        Me.txtAccountantPIN = New TextBox()
+        Me.Label86 = New Label()
+        Me.lnkNotification = New LinkLabel()
+        Me.lnkInstruction = New LinkLabel()
+        Me.btnValidateData = New System.Windows.Forms.Button()
+        Me.tab15CB = New System.Windows.Forms.TabControl()
+        Me.TabPage1 = New System.Windows.Forms.TabPage()
+        Me.TabPage2 = New System.Windows.Forms.TabPage()
+        Me.btnUploadForm = New System.Windows.Forms.Button()
+        Me.btnDSC = New System.Windows.Forms.Button()
+        Me.btnValidateXml = New System.Windows.Forms.Button()
+        Me.btnImportXML = New System.Windows.Forms.Button()
+        Me.btnGenerateXML = New System.Windows.Forms.Button()
+        Me.cboAccountantName = New System.Windows.Forms.ComboBox()
+        Me.cboRBICode = New System.Windows.Forms.ComboBox()
+        Me.Label87 = New System.Windows.Forms.Label()
+        Me.Label10 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.txtOtherNatureOfRemittance = New System.Windows.Forms.TextBox()
+        Me.txtBeneficiaryState = New System.Windows.Forms.TextBox()
+        Me.Label89 = New System.Windows.Forms.Label()
+        Me.Label88 = New System.Windows.Forms.Label()
+        Me.btnRefreshList = New System.Windows.Forms.Button()
+        Me.btnMaster = New System.Windows.Forms.Button()
+        Me.sprValidation = New FarPoint.Win.Spread.FpSpread()
+        Me.sprValidation_Sheet1 = New FarPoint.Win.Spread.SheetView()
+        Me.txtCAPAN = New System.Windows.Forms.TextBox()
+        Me.Label91 = New System.Windows.Forms.Label()
+        Me.txtCAUserID = New System.Windows.Forms.TextBox()
+        Me.Label90 = New System.Windows.Forms.Label()
+        Me.txtAccountantName = New System.Windows.Forms.TextBox()
+        Me.lblFY = New System.Windows.Forms.Label()
+        Me.Label92 = New System.Windows.Forms.Label()
+        Me.cboList = New System.Windows.Forms.ComboBox()
+        Me.Label93 = New System.Windows.Forms.Label()
+        Me.btnNew = New System.Windows.Forms.Button()
+        Me.btnDeleteForm = New System.Windows.Forms.Button()
+        Me.txtAccountantState = New System.Windows.Forms.TextBox()
+        Me.grpCAMaster = New System.Windows.Forms.GroupBox()
+        Me.btnCancelCAMaster = New System.Windows.Forms.Button()
+        Me.btnSaveCAMaster = New System.Windows.Forms.Button()
+        Me.sprCAMaster = New FarPoint.Win.Spread.FpSpread()
+        Me.sprCAMaster_Sheet1 = New FarPoint.Win.Spread.SheetView()
+        Me.txtCAPassword = New System.Windows.Forms.TextBox()
+        Me.Label95 = New System.Windows.Forms.Label()
+        Me.mskCADOB = New System.Windows.Forms.MaskedTextBox()
+        Me.Label94 = New System.Windows.Forms.Label()
+        Me.TabPage3 = New System.Windows.Forms.TabPage()
+        Me.Label102 = New System.Windows.Forms.Label()
+        Me.Label101 = New System.Windows.Forms.Label()
+        Me.Label100 = New System.Windows.Forms.Label()
+        Me.Label99 = New System.Windows.Forms.Label()
+        Me.Label98 = New System.Windows.Forms.Label()
+        Me.Label97 = New System.Windows.Forms.Label()
+        Me.Label96 = New System.Windows.Forms.Label()
+        Me.Label103 = New System.Windows.Forms.Label()
+        Me.Label104 = New System.Windows.Forms.Label()
+        Me.pnlLayout = New System.Windows.Forms.FlowLayoutPanel()
+        Me.SuspendLayout()
+        Me.Label3.AutoSize = True
+        Me.Label3.Name = "Label3"
+        Me.Label106.AutoSize = True
+        Me.Label106.Name = "Label106"
+        Me.Label1.AutoSize = True
+        Me.Label1.Name = "Label1"
+        Me.Label4.AutoSize = True
+        Me.Label4.Name = "Label4"
+        Me.txtBeneficiaryName.Name = "txtBeneficiaryName"
+        Me.txtRemitterName.Name = "txtRemitterName"
+        Me.Label6.AutoSize = True
+        Me.Label6.Name = "Label6"
+        Me.txtBeneficiaryFlat.Name = "txtBeneficiaryFlat"
+        Me.Label5.AutoSize = True
+        Me.Label5.Name = "Label5"
+        Me.txtOtherCurrency.Name = "txtOtherCurrency"
+        Me.Label12.AutoSize = True
+        Me.Label12.Name = "Label12"
+        Me.Label7.AutoSize = True
+        Me.Label7.Name = "Label7"
+        Me.cboRemittanceCountry.Name = "cboRemittanceCountry"
+        Me.txtRemittanceAmountPayableINR.Name = "txtRemittanceAmountPayableINR"
+        Me.Label62.AutoSize = True
+        Me.Label62.Name = "Label62"
+        Me.txtRemittanceAmountPayableForeign.Name = "txtRemittanceAmountPayableForeign"
+        Me.Label73.AutoSize = True
+        Me.Label73.Name = "Label73"
+        Me.Label13.AutoSize = True
+        Me.Label13.Name = "Label13"
+        Me.txtRemittanceOtherBank.Name = "txtRemittanceOtherBank"
+        Me.txtRemittanceBranchOfBank.Name = "txtRemittanceBranchOfBank"
+        Me.Label56.AutoSize = True
+        Me.Label56.Name = "Label56"
+        Me.Label74.AutoSize = True
+        Me.Label74.Name = "Label74"
+        Me.txtBSRCode.Name = "txtBSRCode"
+        Me.Label8.AutoSize = True
+        Me.Label8.Name = "Label8"
+        Me.Label9.AutoSize = True
+        Me.Label9.Name = "Label9"
+        Me.Label14.AutoSize = True
+        Me.Label14.Name = "Label14"
+        Me.Label11.AutoSize = True
+        Me.Label11.Name = "Label11"
+        Me.mskRemittanceDate.Name = "mskRemittanceDate"
+        Me.cboGrossUp.Name = "cboGrossUp"
+        Me.txtAmtChargeableToTax.Name = "txtAmtChargeableToTax"
+        Me.Label17.AutoSize = True
+        Me.Label17.Name = "Label17"
+        Me.txtITSec.Name = "txtITSec"
+        Me.Label16.AutoSize = True
+        Me.Label16.Name = "Label16"
+        Me.Label15.AutoSize = True
+        Me.Label15.Name = "Label15"
+        Me.txtBasis.Name = "txtBasis"
+        Me.Label18.AutoSize = True
+        Me.Label18.Name = "Label18"
+        Me.txtTaxLiability.Name = "txtTaxLiability"
+        Me.Label19.AutoSize = True
+        Me.Label19.Name = "Label19"
+        Me.txtDTAAArtical.Name = "txtDTAAArtical"
+        Me.Label24.AutoSize = True
+        Me.Label24.Name = "Label24"
+        Me.txtRelDTAA.Name = "txtRelDTAA"
+        Me.Label22.AutoSize = True
+        Me.Label22.Name = "Label22"
+        Me.cboResCertificate.Name = "cboResCertificate"
+        Me.Label21.AutoSize = True
+        Me.Label21.Name = "Label21"
+        Me.Label20.AutoSize = True
+        Me.Label20.Name = "Label20"
+        Me.txtRoyaltyTDSRate.Name = "txtRoyaltyTDSRate"
+        Me.Label28.AutoSize = True
+        Me.Label28.Name = "Label28"
+        Me.txtRoyaltyArtical.Name = "txtRoyaltyArtical"
+        Me.Label29.AutoSize = True
+        Me.Label29.Name = "Label29"
+        Me.cboTechServices.Name = "cboTechServices"
+        Me.Label27.AutoSize = True
+        Me.Label27.Name = "Label27"
+        Me.txtDTAATAx.Name = "txtDTAATAx"
+        Me.Label25.AutoSize = True
+        Me.Label25.Name = "Label25"
+        Me.txtTaxableIncomeDTAA.Name = "txtTaxableIncomeDTAA"
+        Me.Label26.AutoSize = True
+        Me.Label26.Name = "Label26"
+        Me.Label37.AutoSize = True
+        Me.Label37.Name = "Label37"
+        Me.Label38.AutoSize = True
+        Me.Label38.Name = "Label38"
+        Me.txtOSNature.Name = "txtOSNature"
+        Me.cboOS.Name = "cboOS"
+        Me.Label39.AutoSize = True
+        Me.Label39.Name = "Label39"
+        Me.Label36.AutoSize = True
+        Me.Label36.Name = "Label36"
+        Me.txtCGBasis.Name = "txtCGBasis"
+        Me.Label33.AutoSize = True
+        Me.Label33.Name = "Label33"
+        Me.txtSTCG.Name = "txtSTCG"
+        Me.Label34.AutoSize = True
+        Me.Label34.Name = "Label34"
+        Me.txtLTCG.Name = "txtLTCG"
+        Me.cboCG.Name = "cboCG"
+        Me.Label35.AutoSize = True
+        Me.Label35.Name = "Label35"
+        Me.Label32.AutoSize = True
+        Me.Label32.Name = "Label32"
+        Me.txtBPBasis.Name = "txtBPBasis"
+        Me.Label31.AutoSize = True
+        Me.Label31.Name = "Label31"
+        Me.txtBPIncome.Name = "txtBPIncome"
+        Me.cboBP.Name = "cboBP"
+        Me.Label30.AutoSize = True
+        Me.Label30.Name = "Label30"
+        Me.cboTaxable.Name = "cboTaxable"
+        Me.Label40.AutoSize = True
+        Me.Label40.Name = "Label40"
+        Me.txtOSReason.Name = "txtOSReason"
+        Me.Label41.AutoSize = True
+        Me.Label41.Name = "Label41"
+        Me.txtOSRate.Name = "txtOSRate"
+        Me.Label329.AutoSize = True
+        Me.Label329.Name = "Label329"
+        Me.Label330.AutoSize = True
+        Me.Label330.Name = "Label330"
+        Me.txtTDSForeign.Name = "txtTDSForeign"
+        Me.Label328.AutoSize = True
+        Me.Label328.Name = "Label328"
+        Me.txtTDSINR.Name = "txtTDSINR"
+        Me.Label331.AutoSize = True
+        Me.Label331.Name = "Label331"
+        Me.mskTDSDate.Name = "mskTDSDate"
+        Me.Label335.AutoSize = True
+        Me.Label335.Name = "Label335"
+        Me.txtActualTDS.Name = "txtActualTDS"
+        Me.Label334.AutoSize = True
+        Me.Label334.Name = "Label334"
+        Me.txtRate.Name = "txtRate"
+        Me.Label42.AutoSize = True
+        Me.Label42.Name = "Label42"
+        Me.Label43.AutoSize = True
+        Me.Label43.Name = "Label43"
+        Me.Label44.AutoSize = True
+        Me.Label44.Name = "Label44"
+        Me.txtCertNo.Name = "txtCertNo"
+        Me.txtFirmName.Name = "txtFirmName"
+        Me.Label46.AutoSize = True
+        Me.Label46.Name = "Label46"
+        Me.txtMembershipNumber.Name = "txtMembershipNumber"
+        Me.Label47.AutoSize = True
+        Me.Label47.Name = "Label47"
+        Me.Label49.AutoSize = True
+        Me.Label49.Name = "Label49"
+        Me.Label45.AutoSize = True
+        Me.Label45.Name = "Label45"
+        Me.Label48.AutoSize = True
+        Me.Label48.Name = "Label48"
+        Me.lblID.AutoSize = True
+        Me.lblID.Name = "lblID"
+        Me.Panel1.Name = "Panel1"
+        Me.btnSave.Text = "Save"
+        Me.btnSave.Name = "btnSave"
+        Me.btnPreview.Text = "Preview"
+        Me.btnPreview.Name = "btnPreview"
+        Me.btnClose.Text = "Close"
+        Me.btnClose.Name = "btnClose"
+        Me.Panel2.Name = "Panel2"
+        Me.Label51.AutoSize = True
+        Me.Label51.Name = "Label51"
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.txtTop.Name = "txtTop"
+        Me.txtLeft.Name = "txtLeft"
+        Me.Label52.AutoSize = True
+        Me.Label52.Name = "Label52"
+        Me.Label270.AutoSize = True
+        Me.Label270.Name = "Label270"
+        Me.lblAssesseeNo.AutoSize = True
+        Me.lblAssesseeNo.Name = "lblAssesseeNo"
+        Me.cboPrefixRemitter.Name = "cboPrefixRemitter"
+        Me.Label50.AutoSize = True
+        Me.Label50.Name = "Label50"
+        Me.Label53.AutoSize = True
+        Me.Label53.Name = "Label53"
+        Me.cboIWe.Name = "cboIWe"
+        Me.Label63.AutoSize = True
+        Me.Label63.Name = "Label63"
+        Me.txtBeneficiaryCity.Name = "txtBeneficiaryCity"
+        Me.Label61.AutoSize = True
+        Me.Label61.Name = "Label61"
+        Me.txtBeneficiaryArea.Name = "txtBeneficiaryArea"
+        Me.Label60.AutoSize = True
+        Me.Label60.Name = "Label60"
+        Me.txtBeneficiaryRoad.Name = "txtBeneficiaryRoad"
+        Me.Label59.AutoSize = True
+        Me.Label59.Name = "Label59"
+        Me.txtBeneficiaryPremises.Name = "txtBeneficiaryPremises"
+        Me.Label58.AutoSize = True
+        Me.Label58.Name = "Label58"
+        Me.Label57.AutoSize = True
+        Me.Label57.Name = "Label57"
+        Me.cboPrefixBeneficiary.Name = "cboPrefixBeneficiary"
+        Me.Label55.AutoSize = True
+        Me.Label55.Name = "Label55"
+        Me.txtPANTAN.Name = "txtPANTAN"
+        Me.Label54.AutoSize = True
+        Me.Label54.Name = "Label54"
+        Me.Label67.AutoSize = True
+        Me.Label67.Name = "Label67"
+        Me.txtOtherCountry.Name = "txtOtherCountry"
+        Me.txtBeneficiaryZIPCode.Name = "txtBeneficiaryZIPCode"
+        Me.Label66.AutoSize = True
+        Me.Label66.Name = "Label66"
+        Me.Label65.AutoSize = True
+        Me.Label65.Name = "Label65"
+        Me.Label64.AutoSize = True
+        Me.Label64.Name = "Label64"
+        Me.txtBPReasonDTAA.Name = "txtBPReasonDTAA"
+        Me.Label76.AutoSize = True
+        Me.Label76.Name = "Label76"
+        Me.cboBPLiableToTaxInIndia.Name = "cboBPLiableToTaxInIndia"
+        Me.Label23.AutoSize = True
+        Me.Label23.Name = "Label23"
+        Me.Label75.AutoSize = True
+        Me.Label75.Name = "Label75"
+        Me.Label72.AutoSize = True
+        Me.Label72.Name = "Label72"
+        Me.txtReasonTaxability.Name = "txtReasonTaxability"
+        Me.cboTaxabilityUnderITAct.Name = "cboTaxabilityUnderITAct"
+        Me.Label71.AutoSize = True
+        Me.Label71.Name = "Label71"
+        Me.cboNatureOfRemittanceCode.Name = "cboNatureOfRemittanceCode"
+        Me.Label70.AutoSize = True
+        Me.Label70.Name = "Label70"
+        Me.cboNatureOfRemittance.Name = "cboNatureOfRemittance"
+        Me.Label69.AutoSize = True
+        Me.Label69.Name = "Label69"
+        Me.cboRemittanceNameOfBank.Name = "cboRemittanceNameOfBank"
+        Me.cboBeneficiaryCountry.Name = "cboBeneficiaryCountry"
+        Me.Label68.AutoSize = True
+        Me.Label68.Name = "Label68"
+        Me.cboRemittanceCurrency.Name = "cboRemittanceCurrency"
+        Me.Label77.AutoSize = True
+        Me.Label77.Name = "Label77"
+        Me.cboTDSRate.Name = "cboTDSRate"
+        Me.Label85.AutoSize = True
+        Me.Label85.Name = "Label85"
+        Me.cboAccountantCountry.Name = "cboAccountantCountry"
+        Me.Label84.AutoSize = True
+        Me.Label84.Name = "Label84"
+        Me.Label83.AutoSize = True
+        Me.Label83.Name = "Label83"
+        Me.txtAccountantCity.Name = "txtAccountantCity"
+        Me.Label82.AutoSize = True
+        Me.Label82.Name = "Label82"
+        Me.txtAccountantArea.Name = "txtAccountantArea"
+        Me.Label81.AutoSize = True
+        Me.Label81.Name = "Label81"
+        Me.txtAccountantRoad.Name = "txtAccountantRoad"
+        Me.Label80.AutoSize = True
+        Me.Label80.Name = "Label80"
+        Me.txtAccountantPremises.Name = "txtAccountantPremises"
+        Me.Label79.AutoSize = True
+        Me.Label79.Name = "Label79"
+        Me.Label78.AutoSize = True
+        Me.Label78.Name = "Label78"
+        Me.txtAccountantFlat.Name = "txtAccountantFlat"
+        Me.txtRegistrationNumber.Name = "txtRegistrationNumber"
+        Me.txtAccountantPIN.Name = "txtAccountantPIN"
+        Me.Label86.AutoSize = True
+        Me.Label86.Name = "Label86"
+        Me.lnkNotification.AutoSize = True
+        Me.lnkNotification.Name = "lnkNotification"
+        Me.lnkInstruction.AutoSize = True
+        Me.lnkInstruction.Name = "lnkInstruction"
+        Me.btnValidateData.Text = "ValidateData"
+        Me.btnValidateData.Name = "btnValidateData"
+        Me.tab15CB.Size = New System.Drawing.Size(900, 40)
+        Me.tab15CB.Name = "tab15CB"
+        Me.TabPage1.Name = "TabPage1"
+        Me.TabPage2.Name = "TabPage2"
+        Me.btnUploadForm.Text = "UploadForm"
+        Me.btnUploadForm.Name = "btnUploadForm"
+        Me.btnDSC.Text = "DSC"
+        Me.btnDSC.Name = "btnDSC"
+        Me.btnValidateXml.Text = "ValidateXml"
+        Me.btnValidateXml.Name = "btnValidateXml"
+        Me.btnImportXML.Text = "ImportXML"
+        Me.btnImportXML.Name = "btnImportXML"
+        Me.btnGenerateXML.Text = "GenerateXML"
+        Me.btnGenerateXML.Name = "btnGenerateXML"
+        Me.cboAccountantName.Name = "cboAccountantName"
+        Me.cboRBICode.Name = "cboRBICode"
+        Me.Label87.AutoSize = True
+        Me.Label87.Name = "Label87"
+        Me.Label10.AutoSize = True
+        Me.Label10.Name = "Label10"
+        Me.Label2.AutoSize = True
+        Me.Label2.Name = "Label2"
+        Me.txtOtherNatureOfRemittance.Name = "txtOtherNatureOfRemittance"
+        Me.txtBeneficiaryState.Name = "txtBeneficiaryState"
+        Me.Label89.AutoSize = True
+        Me.Label89.Name = "Label89"
+        Me.Label88.AutoSize = True
+        Me.Label88.Name = "Label88"
+        Me.btnRefreshList.Text = "RefreshList"
+        Me.btnRefreshList.Name = "btnRefreshList"
+        Me.btnMaster.Text = "Master"
+        Me.btnMaster.Name = "btnMaster"
+        Me.sprValidation.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprValidation_Sheet1})
+        Me.sprValidation.Size = New System.Drawing.Size(900, 220)
+        Me.sprValidation.Name = "sprValidation"
+        Me.txtCAPAN.Name = "txtCAPAN"
+        Me.Label91.AutoSize = True
+        Me.Label91.Name = "Label91"
+        Me.txtCAUserID.Name = "txtCAUserID"
+        Me.Label90.AutoSize = True
+        Me.Label90.Name = "Label90"
+        Me.txtAccountantName.Name = "txtAccountantName"
+        Me.lblFY.AutoSize = True
+        Me.lblFY.Name = "lblFY"
+        Me.Label92.AutoSize = True
+        Me.Label92.Name = "Label92"
+        Me.cboList.Name = "cboList"
+        Me.Label93.AutoSize = True
+        Me.Label93.Name = "Label93"
+        Me.btnNew.Text = "New"
+        Me.btnNew.Name = "btnNew"
+        Me.btnDeleteForm.Text = "DeleteForm"
+        Me.btnDeleteForm.Name = "btnDeleteForm"
+        Me.txtAccountantState.Name = "txtAccountantState"
+        Me.grpCAMaster.Name = "grpCAMaster"
+        Me.btnCancelCAMaster.Text = "CancelCAMaster"
+        Me.btnCancelCAMaster.Name = "btnCancelCAMaster"
+        Me.btnSaveCAMaster.Text = "SaveCAMaster"
+        Me.btnSaveCAMaster.Name = "btnSaveCAMaster"
+        Me.sprCAMaster.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprCAMaster_Sheet1})
+        Me.sprCAMaster.Size = New System.Drawing.Size(900, 220)
+        Me.sprCAMaster.Name = "sprCAMaster"
+        Me.txtCAPassword.Name = "txtCAPassword"
+        Me.Label95.AutoSize = True
+        Me.Label95.Name = "Label95"
+        Me.mskCADOB.Name = "mskCADOB"
+        Me.Label94.AutoSize = True
+        Me.Label94.Name = "Label94"
+        Me.TabPage3.Name = "TabPage3"
+        Me.Label102.AutoSize = True
+        Me.Label102.Name = "Label102"
+        Me.Label101.AutoSize = True
+        Me.Label101.Name = "Label101"
+        Me.Label100.AutoSize = True
+        Me.Label100.Name = "Label100"
+        Me.Label99.AutoSize = True
+        Me.Label99.Name = "Label99"
+        Me.Label98.AutoSize = True
+        Me.Label98.Name = "Label98"
+        Me.Label97.AutoSize = True
+        Me.Label97.Name = "Label97"
+        Me.Label96.AutoSize = True
+        Me.Label96.Name = "Label96"
+        Me.Label103.AutoSize = True
+        Me.Label103.Name = "Label103"
+        Me.Label104.AutoSize = True
+        Me.Label104.Name = "Label104"
+        Me.tab15CB.Controls.Add(Me.TabPage1)
+        Me.tab15CB.Controls.Add(Me.TabPage2)
+        Me.tab15CB.Controls.Add(Me.TabPage3)
+        Me.pnlLayout.Controls.Add(Me.Label3)
+        Me.pnlLayout.Controls.Add(Me.Label106)
+        Me.pnlLayout.Controls.Add(Me.Label1)
+        Me.pnlLayout.Controls.Add(Me.Label4)
+        Me.pnlLayout.Controls.Add(Me.txtBeneficiaryName)
+        Me.pnlLayout.Controls.Add(Me.txtRemitterName)
+        Me.pnlLayout.Controls.Add(Me.Label6)
+        Me.pnlLayout.Controls.Add(Me.txtBeneficiaryFlat)
+        Me.pnlLayout.Controls.Add(Me.Label5)
+        Me.pnlLayout.Controls.Add(Me.txtOtherCurrency)
+        Me.pnlLayout.Controls.Add(Me.Label12)
+        Me.pnlLayout.Controls.Add(Me.Label7)
+        Me.pnlLayout.Controls.Add(Me.cboRemittanceCountry)
+        Me.pnlLayout.Controls.Add(Me.txtRemittanceAmountPayableINR)
+        Me.pnlLayout.Controls.Add(Me.Label62)
+        Me.pnlLayout.Controls.Add(Me.txtRemittanceAmountPayableForeign)
+        Me.pnlLayout.Controls.Add(Me.Label73)
+        Me.pnlLayout.Controls.Add(Me.Label13)
+        Me.pnlLayout.Controls.Add(Me.txtRemittanceOtherBank)
+        Me.pnlLayout.Controls.Add(Me.txtRemittanceBranchOfBank)
+        Me.pnlLayout.Controls.Add(Me.Label56)
+        Me.pnlLayout.Controls.Add(Me.Label74)
+        Me.pnlLayout.Controls.Add(Me.txtBSRCode)
+        Me.pnlLayout.Controls.Add(Me.Label8)
+        Me.pnlLayout.Controls.Add(Me.Label9)
+        Me.pnlLayout.Controls.Add(Me.Label14)
+        Me.pnlLayout.Controls.Add(Me.Label11)
+        Me.pnlLayout.Controls.Add(Me.mskRemittanceDate)
+        Me.pnlLayout.Controls.Add(Me.cboGrossUp)
+        Me.pnlLayout.Controls.Add(Me.txtAmtChargeableToTax)
+        Me.pnlLayout.Controls.Add(Me.Label17)
+        Me.pnlLayout.Controls.Add(Me.txtITSec)
+        Me.pnlLayout.Controls.Add(Me.Label16)
+        Me.pnlLayout.Controls.Add(Me.Label15)
+        Me.pnlLayout.Controls.Add(Me.txtBasis)
+        Me.pnlLayout.Controls.Add(Me.Label18)
+        Me.pnlLayout.Controls.Add(Me.txtTaxLiability)
+        Me.pnlLayout.Controls.Add(Me.Label19)
+        Me.pnlLayout.Controls.Add(Me.txtDTAAArtical)
+        Me.pnlLayout.Controls.Add(Me.Label24)
+        Me.pnlLayout.Controls.Add(Me.txtRelDTAA)
+        Me.pnlLayout.Controls.Add(Me.Label22)
+        Me.pnlLayout.Controls.Add(Me.cboResCertificate)
+        Me.pnlLayout.Controls.Add(Me.Label21)
+        Me.pnlLayout.Controls.Add(Me.Label20)
+        Me.pnlLayout.Controls.Add(Me.txtRoyaltyTDSRate)
+        Me.pnlLayout.Controls.Add(Me.Label28)
+        Me.pnlLayout.Controls.Add(Me.txtRoyaltyArtical)
+        Me.pnlLayout.Controls.Add(Me.Label29)
+        Me.pnlLayout.Controls.Add(Me.cboTechServices)
+        Me.pnlLayout.Controls.Add(Me.Label27)
+        Me.pnlLayout.Controls.Add(Me.txtDTAATAx)
+        Me.pnlLayout.Controls.Add(Me.Label25)
+        Me.pnlLayout.Controls.Add(Me.txtTaxableIncomeDTAA)
+        Me.pnlLayout.Controls.Add(Me.Label26)
+        Me.pnlLayout.Controls.Add(Me.Label37)
+        Me.pnlLayout.Controls.Add(Me.Label38)
+        Me.pnlLayout.Controls.Add(Me.txtOSNature)
+        Me.pnlLayout.Controls.Add(Me.cboOS)
+        Me.pnlLayout.Controls.Add(Me.Label39)
+        Me.pnlLayout.Controls.Add(Me.Label36)
+        Me.pnlLayout.Controls.Add(Me.txtCGBasis)
+        Me.pnlLayout.Controls.Add(Me.Label33)
+        Me.pnlLayout.Controls.Add(Me.txtSTCG)
+        Me.pnlLayout.Controls.Add(Me.Label34)
+        Me.pnlLayout.Controls.Add(Me.txtLTCG)
+        Me.pnlLayout.Controls.Add(Me.cboCG)
+        Me.pnlLayout.Controls.Add(Me.Label35)
+        Me.pnlLayout.Controls.Add(Me.Label32)
+        Me.pnlLayout.Controls.Add(Me.txtBPBasis)
+        Me.pnlLayout.Controls.Add(Me.Label31)
+        Me.pnlLayout.Controls.Add(Me.txtBPIncome)
+        Me.pnlLayout.Controls.Add(Me.cboBP)
+        Me.pnlLayout.Controls.Add(Me.Label30)
+        Me.pnlLayout.Controls.Add(Me.cboTaxable)
+        Me.pnlLayout.Controls.Add(Me.Label40)
+        Me.pnlLayout.Controls.Add(Me.txtOSReason)
+        Me.pnlLayout.Controls.Add(Me.Label41)
+        Me.pnlLayout.Controls.Add(Me.txtOSRate)
+        Me.pnlLayout.Controls.Add(Me.Label329)
+        Me.pnlLayout.Controls.Add(Me.Label330)
+        Me.pnlLayout.Controls.Add(Me.txtTDSForeign)
+        Me.pnlLayout.Controls.Add(Me.Label328)
+        Me.pnlLayout.Controls.Add(Me.txtTDSINR)
+        Me.pnlLayout.Controls.Add(Me.Label331)
+        Me.pnlLayout.Controls.Add(Me.mskTDSDate)
+        Me.pnlLayout.Controls.Add(Me.Label335)
+        Me.pnlLayout.Controls.Add(Me.txtActualTDS)
+        Me.pnlLayout.Controls.Add(Me.Label334)
+        Me.pnlLayout.Controls.Add(Me.txtRate)
+        Me.pnlLayout.Controls.Add(Me.Label42)
+        Me.pnlLayout.Controls.Add(Me.Label43)
+        Me.pnlLayout.Controls.Add(Me.Label44)
+        Me.pnlLayout.Controls.Add(Me.txtCertNo)
+        Me.pnlLayout.Controls.Add(Me.txtFirmName)
+        Me.pnlLayout.Controls.Add(Me.Label46)
+        Me.pnlLayout.Controls.Add(Me.txtMembershipNumber)
+        Me.pnlLayout.Controls.Add(Me.Label47)
+        Me.pnlLayout.Controls.Add(Me.Label49)
+        Me.pnlLayout.Controls.Add(Me.Label45)
+        Me.pnlLayout.Controls.Add(Me.Label48)
+        Me.pnlLayout.Controls.Add(Me.lblID)
+        Me.pnlLayout.Controls.Add(Me.btnSave)
+        Me.pnlLayout.Controls.Add(Me.btnPreview)
+        Me.pnlLayout.Controls.Add(Me.btnClose)
+        Me.pnlLayout.Controls.Add(Me.Label51)
+        Me.pnlLayout.Controls.Add(Me.txtTop)
+        Me.pnlLayout.Controls.Add(Me.txtLeft)
+        Me.pnlLayout.Controls.Add(Me.Label52)
+        Me.pnlLayout.Controls.Add(Me.Label270)
+        Me.pnlLayout.Controls.Add(Me.lblAssesseeNo)
+        Me.pnlLayout.Controls.Add(Me.cboPrefixRemitter)
+        Me.pnlLayout.Controls.Add(Me.Label50)
+        Me.pnlLayout.Controls.Add(Me.Label53)
+        Me.pnlLayout.Controls.Add(Me.cboIWe)
+        Me.pnlLayout.Controls.Add(Me.Label63)
+        Me.pnlLayout.Controls.Add(Me.txtBeneficiaryCity)
+        Me.pnlLayout.Controls.Add(Me.Label61)
+        Me.pnlLayout.Controls.Add(Me.txtBeneficiaryArea)
+        Me.pnlLayout.Controls.Add(Me.Label60)
+        Me.pnlLayout.Controls.Add(Me.txtBeneficiaryRoad)
+        Me.pnlLayout.Controls.Add(Me.Label59)
+        Me.pnlLayout.Controls.Add(Me.txtBeneficiaryPremises)
+        Me.pnlLayout.Controls.Add(Me.Label58)
+        Me.pnlLayout.Controls.Add(Me.Label57)
+        Me.pnlLayout.Controls.Add(Me.cboPrefixBeneficiary)
+        Me.pnlLayout.Controls.Add(Me.Label55)
+        Me.pnlLayout.Controls.Add(Me.txtPANTAN)
+        Me.pnlLayout.Controls.Add(Me.Label54)
+        Me.pnlLayout.Controls.Add(Me.Label67)
+        Me.pnlLayout.Controls.Add(Me.txtOtherCountry)
+        Me.pnlLayout.Controls.Add(Me.txtBeneficiaryZIPCode)
+        Me.pnlLayout.Controls.Add(Me.Label66)
+        Me.pnlLayout.Controls.Add(Me.Label65)
+        Me.pnlLayout.Controls.Add(Me.Label64)
+        Me.pnlLayout.Controls.Add(Me.txtBPReasonDTAA)
+        Me.pnlLayout.Controls.Add(Me.Label76)
+        Me.pnlLayout.Controls.Add(Me.cboBPLiableToTaxInIndia)
+        Me.pnlLayout.Controls.Add(Me.Label23)
+        Me.pnlLayout.Controls.Add(Me.Label75)
+        Me.pnlLayout.Controls.Add(Me.Label72)
+        Me.pnlLayout.Controls.Add(Me.txtReasonTaxability)
+        Me.pnlLayout.Controls.Add(Me.cboTaxabilityUnderITAct)
+        Me.pnlLayout.Controls.Add(Me.Label71)
+        Me.pnlLayout.Controls.Add(Me.cboNatureOfRemittanceCode)
+        Me.pnlLayout.Controls.Add(Me.Label70)
+        Me.pnlLayout.Controls.Add(Me.cboNatureOfRemittance)
+        Me.pnlLayout.Controls.Add(Me.Label69)
+        Me.pnlLayout.Controls.Add(Me.cboRemittanceNameOfBank)
+        Me.pnlLayout.Controls.Add(Me.cboBeneficiaryCountry)
+        Me.pnlLayout.Controls.Add(Me.Label68)
+        Me.pnlLayout.Controls.Add(Me.cboRemittanceCurrency)
+        Me.pnlLayout.Controls.Add(Me.Label77)
+        Me.pnlLayout.Controls.Add(Me.cboTDSRate)
+        Me.pnlLayout.Controls.Add(Me.Label85)
+        Me.pnlLayout.Controls.Add(Me.cboAccountantCountry)
+        Me.pnlLayout.Controls.Add(Me.Label84)
+        Me.pnlLayout.Controls.Add(Me.Label83)
+        Me.pnlLayout.Controls.Add(Me.txtAccountantCity)
+        Me.pnlLayout.Controls.Add(Me.Label82)
+        Me.pnlLayout.Controls.Add(Me.txtAccountantArea)
+        Me.pnlLayout.Controls.Add(Me.Label81)
+        Me.pnlLayout.Controls.Add(Me.txtAccountantRoad)
+        Me.pnlLayout.Controls.Add(Me.Label80)
+        Me.pnlLayout.Controls.Add(Me.txtAccountantPremises)
+        Me.pnlLayout.Controls.Add(Me.Label79)
+        Me.pnlLayout.Controls.Add(Me.Label78)
+        Me.pnlLayout.Controls.Add(Me.txtAccountantFlat)
+        Me.pnlLayout.Controls.Add(Me.txtRegistrationNumber)
+        Me.pnlLayout.Controls.Add(Me.txtAccountantPIN)
+        Me.pnlLayout.Controls.Add(Me.Label86)
+        Me.pnlLayout.Controls.Add(Me.lnkNotification)
+        Me.pnlLayout.Controls.Add(Me.lnkInstruction)
+        Me.pnlLayout.Controls.Add(Me.btnValidateData)
+        Me.pnlLayout.Controls.Add(Me.tab15CB)
+        Me.pnlLayout.Controls.Add(Me.btnUploadForm)
+        Me.pnlLayout.Controls.Add(Me.btnDSC)
+        Me.pnlLayout.Controls.Add(Me.btnValidateXml)
+        Me.pnlLayout.Controls.Add(Me.btnImportXML)
+        Me.pnlLayout.Controls.Add(Me.btnGenerateXML)
+        Me.pnlLayout.Controls.Add(Me.cboAccountantName)
+        Me.pnlLayout.Controls.Add(Me.cboRBICode)
+        Me.pnlLayout.Controls.Add(Me.Label87)
+        Me.pnlLayout.Controls.Add(Me.Label10)
+        Me.pnlLayout.Controls.Add(Me.Label2)
+        Me.pnlLayout.Controls.Add(Me.txtOtherNatureOfRemittance)
+        Me.pnlLayout.Controls.Add(Me.txtBeneficiaryState)
+        Me.pnlLayout.Controls.Add(Me.Label89)
+        Me.pnlLayout.Controls.Add(Me.Label88)
+        Me.pnlLayout.Controls.Add(Me.btnRefreshList)
+        Me.pnlLayout.Controls.Add(Me.btnMaster)
+        Me.pnlLayout.Controls.Add(Me.sprValidation)
+        Me.pnlLayout.Controls.Add(Me.txtCAPAN)
+        Me.pnlLayout.Controls.Add(Me.Label91)
+        Me.pnlLayout.Controls.Add(Me.txtCAUserID)
+        Me.pnlLayout.Controls.Add(Me.Label90)
+        Me.pnlLayout.Controls.Add(Me.txtAccountantName)
+        Me.pnlLayout.Controls.Add(Me.lblFY)
+        Me.pnlLayout.Controls.Add(Me.Label92)
+        Me.pnlLayout.Controls.Add(Me.cboList)
+        Me.pnlLayout.Controls.Add(Me.Label93)
+        Me.pnlLayout.Controls.Add(Me.btnNew)
+        Me.pnlLayout.Controls.Add(Me.btnDeleteForm)
+        Me.pnlLayout.Controls.Add(Me.txtAccountantState)
+        Me.pnlLayout.Controls.Add(Me.btnCancelCAMaster)
+        Me.pnlLayout.Controls.Add(Me.btnSaveCAMaster)
+        Me.pnlLayout.Controls.Add(Me.sprCAMaster)
+        Me.pnlLayout.Controls.Add(Me.txtCAPassword)
+        Me.pnlLayout.Controls.Add(Me.Label95)
+        Me.pnlLayout.Controls.Add(Me.mskCADOB)
+        Me.pnlLayout.Controls.Add(Me.Label94)
+        Me.pnlLayout.Controls.Add(Me.Label102)
+        Me.pnlLayout.Controls.Add(Me.Label101)
+        Me.pnlLayout.Controls.Add(Me.Label100)
+        Me.pnlLayout.Controls.Add(Me.Label99)
+        Me.pnlLayout.Controls.Add(Me.Label98)
+        Me.pnlLayout.Controls.Add(Me.Label97)
+        Me.pnlLayout.Controls.Add(Me.Label96)
+        Me.pnlLayout.Controls.Add(Me.Label103)
+        Me.pnlLayout.Controls.Add(Me.Label104)
+        Me.pnlLayout.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.pnlLayout.AutoScroll = True
+        Me.pnlLayout.Name = "pnlLayout"
+        Me.ClientSize = New System.Drawing.Size(1000, 650)
+        Me.Controls.Add(Me.pnlLayout)
+        Me.Name = "frmForm15CBNew"
+        Me.Text = "Form 15CB"
+        Me.ResumeLayout(False)
+    End Sub
+
+End Class
