@@ -264,7 +264,7 @@ err_Renamed:
     ''' <summary>
     ''' The table checks run first, ahead of the receipt-number fill and ResetForm below.
     ''' </summary>
-    Private Sub frmForm16_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub frmForm16_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         On Error GoTo err_Renamed
         Call CheckTableTDS_TRACES_AnnexureI_BIN_Details_16()
         Call CheckTableTDS_TRACES_AnnexureII_TDS_Details_16()

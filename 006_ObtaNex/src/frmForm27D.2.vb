@@ -16,7 +16,7 @@ Partial Public Class frmForm27D
     ''' Any runtime error in the load steps shows a message and jumps to EXIT1, so every step after
     ''' the failing one is skipped.
     ''' </summary>
-    Private Sub frmForm27D_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmForm27D_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error GoTo ERR1
 
         CheckTableTDS_Form27D()
