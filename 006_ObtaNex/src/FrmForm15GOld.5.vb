@@ -93,7 +93,7 @@ ErrHand:
         Resume ExitHere
     End Sub
 
-    Private Sub FrmForm15G_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FrmForm15G_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' These locals hide the form's own Left and Top properties inside this method.
         Dim Left As Short
         Dim Top As Short

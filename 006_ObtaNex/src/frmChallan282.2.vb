@@ -18,7 +18,7 @@ Partial Public Class frmChallan282
             lblCess.Text = "Education Cess"
         End If
     End Sub
-    Private Sub frmChallan282_Load(sender As Object, e As EventArgs)
+    Private Sub frmChallan282_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim lft, top As Int16
         ' Any failure shows the message and skips every remaining load step.
         On Error GoTo ER

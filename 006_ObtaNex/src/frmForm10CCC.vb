@@ -378,7 +378,7 @@ L1:
         txtAddress.SelectAll()
     End Sub
 
-    Private Sub txtAY_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtAY_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtAY.GotFocus
         txtAY.SelectAll()
     End Sub
 
@@ -390,11 +390,11 @@ L1:
         txtDeductionAmt.SelectAll()
     End Sub
 
-    Private Sub txtCurrentDate_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtCurrentDate_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCurrentDate.GotFocus
         txtCurrentDate.SelectAll()
     End Sub
 
-    Private Sub txtAnnexureAY_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtAnnexureAY_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtAnnexureAY.GotFocus
         txtAnnexureAY.SelectAll()
     End Sub
 
@@ -431,7 +431,7 @@ L1:
         txtRemark.SelectAll()
     End Sub
 
-    Private Sub txtCAName_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtCAName_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCAName.GotFocus
         txtCAName.SelectAll()
     End Sub
 

@@ -379,10 +379,10 @@ Line2:
     Private Sub txtPlaceVerify2_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPlaceVerify2.GotFocus
         txtPlaceVerify2.SelectAll()
     End Sub
-    Private Sub mskDate1_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mskDate1_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mskDate1.GotFocus
         mskDate1.SelectAll()
     End Sub
-    Private Sub mskDate2_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mskDate2_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mskDate2.GotFocus
         mskDate2.SelectAll()
     End Sub
     Private Sub txtLeft_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtLeft.GotFocus

@@ -563,7 +563,7 @@ AddError:
         txtAdd2.SelectAll()
     End Sub
 
-    Private Sub txtAssessmentYear_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtAssessmentYear_GotFocus(sender As Object, e As EventArgs) Handles txtAssessmentYear.GotFocus
         txtAssessmentYear.SelectAll()
     End Sub
 

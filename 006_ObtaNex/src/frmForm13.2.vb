@@ -4,7 +4,7 @@ Imports CrystalDecisions.Shared
 Partial Public Class frmForm13
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmForm13_Load(sender As Object, e As EventArgs)
+    Private Sub frmForm13_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Any error below jumps to ErrPart, so every step after the failing one is skipped and the
         ' fields it would have filled stay as the designer left them.
         On Error GoTo ErrPart

@@ -682,4 +682,20 @@ L1:
             SetCrText(ReportToView, c.Name, c.Text)
         Next
     End Sub
+
+    ' The Annexure I and I-A preview buttons had no handlers: written like Button9_Click (Annexure II).
+    ' Annexure I prints the schedule grid of the income source chosen in cboIncomeSource.
+    Private Sub btnPreviewAnnexureI_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreviewAnnexureI.Click
+        Dim f1 As String = "Name : " & txtName.Text & "/nAY : " & cboAssessmentYear.Text & "/n/fb1/cANNEXURE I/fb0/n/c/fb1SCHEDULE - " & cboIncomeSource.Text & "/fb0"
+        Dim f2 As String = "/fb0Date  : " & Date.Today.ToString("dd/MM/yyyy")
+        For Each spr As FarPoint.Win.Spread.FpSpread In New FarPoint.Win.Spread.FpSpread() {sprSalari, sprIntOnSecurities, sprOtherInterest, sprInsurenceIII, sprNotInsuranceCommission, sprLotteryCommission, sprFees, sprImmovableProperty, sprUnits, sprRent, sprDividends, sprContract}
+            If spr.Visible Then PrintSpreadSheet(spr, f1, f2) : Exit For
+        Next
+    End Sub
+
+    Private Sub btnPreviewAnnexureIA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreviewAnnexureIA.Click
+        Dim f1 As String = "Name : " & txtName.Text & "/nAY : " & cboAssessmentYear.Text & "/n/fb1/cANNEXURE I-A/fb0"
+        Dim f2 As String = "/fb0Date  : " & Date.Today.ToString("dd/MM/yyyy")
+        PrintSpreadSheet(sprAnnIA, f1, f2)
+    End Sub
 End Class

@@ -254,7 +254,7 @@ PROC_ERR:
         Resume PROC_EXIT
     End Sub
 
-    Private Sub FrmForm15G_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub FrmForm15G_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Dim intLeft, intTop As Short
 
         On Error GoTo PROC_ERR

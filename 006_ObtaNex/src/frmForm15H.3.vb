@@ -169,7 +169,7 @@ ErrHandler:
         Resume ExitHere
     End Sub
 
-    Private Sub FrmForm15H_Load(sender As Object, e As EventArgs)
+    Private Sub FrmForm15H_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         On Error GoTo ErrHandler
 
         lblFY.Text = frmAssesseeIndex.cboFY.Text

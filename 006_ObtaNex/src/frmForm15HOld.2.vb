@@ -269,7 +269,7 @@ Partial Public Class frmForm15HOld
     ''' go on without a fixed row limit. Moving backward adds nothing. Trailing blank rows are not
     ''' counted by NonEmptyRowCount when printing.
     ''' </summary>
-    Private Sub spr15HShares_Advance(sender As Object, e As FarPoint.Win.Spread.AdvanceEventArgs)
+    Private Sub spr15HShares_Advance(sender As Object, e As FarPoint.Win.Spread.AdvanceEventArgs) Handles spr15HShares.Advance
         If e.AdvanceNext = True Then
             spr15HShares_Sheet1.RowCount = spr15HShares_Sheet1.RowCount + 1
         Else

@@ -189,7 +189,7 @@ err_Renamed:
         MsgBox("Error at frmForm15H : LoadForm15HAccounts " & vbCrLf & Err.Description, MsgBoxStyle.Information)
         Resume exit_err
     End Sub 'LoadForm15HAccounts
-    Private Sub FrmForm15H_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FrmForm15H_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error GoTo err_Renamed
         Dim form15Hkey As FarPoint.Win.Spread.InputMap
         Dim side As Short

@@ -169,4 +169,14 @@ Partial Public Class frmForm26QC
     Private Sub picChrome_Click(sender As Object, e As EventArgs) Handles picChrome.Click
         Call Payment26QCchrome()
     End Sub
+
+    ' btnEPayment had no handler (issue 13): the licence check of the subsequent-payment button, then
+    ' the browser automation the Chrome picture starts.
+    Private Sub btnEPayment_Click(sender As Object, e As EventArgs) Handles btnEPayment.Click
+        If LicenseType = License_Type.DEMO_EXPIRED Then
+            MsgBox("Demo Version Expired.Challan will be completly filled with master data for e-Payment." & vbCrLf & "This feature available only with License Version", vbExclamation)
+            Exit Sub
+        End If
+        Call Payment26QCchrome()
+    End Sub
 End Class

@@ -165,7 +165,7 @@ ErrPart:
 		Resume ExitPart
 	End Sub
 	
-	Private Sub frmForm26QD_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+	Private Sub frmForm26QD_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		'Purpose        :   Set Form Size, Backcolor and Margins
 		On Error GoTo ErrPart
 		Dim sngLeft As Short

@@ -423,4 +423,14 @@ L1:
         Payment26QDchrome()
     End Sub
 
+
+    ' The e-payment buttons had no handlers (issue 13): the licence check of 26QC's payment buttons,
+    ' then the browser automation the Chrome picture starts (the portal asks first or subsequent).
+    Private Sub btnEPayment_Click(sender As Object, e As EventArgs) Handles btnEPayment.Click, btnEPaymentSubSequent.Click
+        If LicenseType = License_Type.DEMO_EXPIRED Then
+            MsgBox("Demo Version Expired.Challan will be completly filled with master data for e-Payment." & vbCrLf & "This feature available only with License Version", vbExclamation)
+            Exit Sub
+        End If
+        Payment26QDchrome()
+    End Sub
 End Class

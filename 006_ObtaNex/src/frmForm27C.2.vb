@@ -3,7 +3,7 @@ Imports System.Data.SqlClient
 Partial Public Class frmForm27C
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmForm27C_Load(sender As Object, e As EventArgs)
+    Private Sub frmForm27C_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Any failure jumps to the message and skips every later step, so fields, combo, margins
         ' and title stay partly filled.
         On Error GoTo Err_Handler

@@ -149,7 +149,7 @@ PROC_ERR:
 
     End Sub
 
-    Private Sub frmForm28A_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmForm28A_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error GoTo PROC_ERR
         Dim i As Integer
         Dim Temp_Max_Year As Integer

@@ -510,7 +510,7 @@ L1:
         txtAddress1.SelectAll()
     End Sub
 
-    Private Sub txtPAN_Enter(sender As Object, e As EventArgs)
+    Private Sub txtPAN_Enter(sender As Object, e As EventArgs) Handles txtPAN.Enter
         txtPAN.SelectAll()
     End Sub
 

@@ -429,7 +429,7 @@ Err_Renamed:
     ''' Fills the form from the assessee master on frmAssesseeIndex. It then loads the saved Form
     ''' 34A data and the margins.
     ''' </summary>
-    Private Sub frmForm34A_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmForm34A_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim shpLeft As Short
         Dim shpTop As Short
         On Error GoTo Err_Renamed

@@ -1,7 +1,7 @@
 Partial Public Class frmForm36New
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmForm36New_Load(sender As Object, e As EventArgs)
+    Private Sub frmForm36New_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim nLeft, nTop As Int16
 
         ' With Resume Next, a step that fails is skipped and the rest of the load still runs, so a

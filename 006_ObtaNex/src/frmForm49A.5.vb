@@ -16,7 +16,7 @@ Partial Friend Class frmForm49A
 
     End Sub
 
-    Private Sub frmForm49A_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub frmForm49A_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         Dim intLeft As Int16, intTop As Int16
         On Error GoTo errHandler

@@ -12,7 +12,7 @@ Partial Public Class frmForm49AA
     ''' Sets up the screen: ensures both tables exist, fills defaults, loads saved print margins and
     ''' fills the lists. Any error shows a message and leaves the screen partly set up.
     ''' </summary>
-    Private Sub frmForm49AA_Load(sender As Object, e As EventArgs)
+    Private Sub frmForm49AA_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim x, y As Short
 
         On Error GoTo Err_Handler
@@ -350,7 +350,7 @@ Err_Handler:
         txtMotherMiddleName.SelectAll()
     End Sub
 
-    Private Sub txtResFlat_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtResFlat_GotFocus(sender As Object, e As EventArgs) Handles txtResFlat.GotFocus
         txtResFlat.SelectAll()
     End Sub
 
@@ -358,23 +358,23 @@ Err_Handler:
         txtResPO.SelectAll()
     End Sub
 
-    Private Sub txtResPremises_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtResPremises_GotFocus(sender As Object, e As EventArgs) Handles txtResPremises.GotFocus
         txtResPremises.SelectAll()
     End Sub
 
-    Private Sub txtResTaluka_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtResTaluka_GotFocus(sender As Object, e As EventArgs) Handles txtResTaluka.GotFocus
         txtResTaluka.SelectAll()
     End Sub
 
-    Private Sub txtResDist_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtResDist_GotFocus(sender As Object, e As EventArgs) Handles txtResDist.GotFocus
         txtResDist.SelectAll()
     End Sub
 
-    Private Sub txtResPIN_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtResPIN_GotFocus(sender As Object, e As EventArgs) Handles txtResPIN.GotFocus
         txtResPIN.SelectAll()
     End Sub
 
-    Private Sub txtOffFlat_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtOffFlat_GotFocus(sender As Object, e As EventArgs) Handles txtOffFlat.GotFocus
         txtOffFlat.SelectAll()
     End Sub
 
@@ -382,47 +382,47 @@ Err_Handler:
         txtOffPO.SelectAll()
     End Sub
 
-    Private Sub txtOffPremises_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtOffPremises_GotFocus(sender As Object, e As EventArgs) Handles txtOffPremises.GotFocus
         txtOffPremises.SelectAll()
     End Sub
 
-    Private Sub txtOffTaluka_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtOffTaluka_GotFocus(sender As Object, e As EventArgs) Handles txtOffTaluka.GotFocus
         txtOffTaluka.SelectAll()
     End Sub
 
-    Private Sub txtOffDist_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtOffDist_GotFocus(sender As Object, e As EventArgs) Handles txtOffDist.GotFocus
         txtOffDist.SelectAll()
     End Sub
 
-    Private Sub txtOffPIN_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtOffPIN_GotFocus(sender As Object, e As EventArgs) Handles txtOffPIN.GotFocus
         txtOffPIN.SelectAll()
     End Sub
 
-    Private Sub txtOfficeName_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtOfficeName_GotFocus(sender As Object, e As EventArgs) Handles txtOfficeName.GotFocus
         txtOfficeName.SelectAll()
     End Sub
 
-    Private Sub txtCountryCode_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtCountryCode_GotFocus(sender As Object, e As EventArgs) Handles txtCountryCode.GotFocus
         txtCountryCode.SelectAll()
     End Sub
 
-    Private Sub txtSTDCode_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtSTDCode_GotFocus(sender As Object, e As EventArgs) Handles txtSTDCode.GotFocus
         txtSTDCode.SelectAll()
     End Sub
 
-    Private Sub txtPhone_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtPhone_GotFocus(sender As Object, e As EventArgs) Handles txtPhone.GotFocus
         txtPhone.SelectAll()
     End Sub
 
-    Private Sub txtEmail_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtEmail_GotFocus(sender As Object, e As EventArgs) Handles txtEmail.GotFocus
         txtEmail.SelectAll()
     End Sub
 
-    Private Sub txtRegNo_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtRegNo_GotFocus(sender As Object, e As EventArgs) Handles txtRegNo.GotFocus
         txtRegNo.SelectAll()
     End Sub
 
-    Private Sub txtISDCode_GotFocus(sender As Object, e As EventArgs)
+    Private Sub txtISDCode_GotFocus(sender As Object, e As EventArgs) Handles txtISDCode.GotFocus
         txtISDCode.SelectAll()
     End Sub
 

@@ -162,7 +162,7 @@ L1:
         Resume L0
     End Sub
 
-    Private Sub frmForm49B_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmForm49B_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim Left As Int16
         Dim Top As Int16
 

@@ -401,11 +401,11 @@ ErrHandler:
     Private Sub txtAmount_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAmount.GotFocus
         txtAmount.SelectAll()
     End Sub
-    Private Sub txtDetails_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtDetails_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDetails.GotFocus
         txtDetails.SelectAll()
     End Sub
 
-    Private Sub txtReasons_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtReasons_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtReasons.GotFocus
         txtReasons.SelectAll()
     End Sub
 

@@ -3,7 +3,7 @@ Imports System.Data.SqlClient
 Partial Public Class frmForm61A
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmForm61A_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmForm61A_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         On Error GoTo ErrHandler
         Dim intLeft As Short

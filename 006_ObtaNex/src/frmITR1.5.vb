@@ -3,7 +3,7 @@ Partial Public Class frmITR1
 
 #Region "Methods"
 
-    Private Sub frmITR1_Load(sender As Object, e As System.EventArgs)
+    Private Sub frmITR1_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         On Error GoTo ErrHand
 
         MdiParent = Me.MdiParent

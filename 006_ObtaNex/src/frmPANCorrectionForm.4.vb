@@ -293,7 +293,7 @@ L1:
 
     End Sub
 
-    Private Sub frmNewPANForm_Load(sender As Object, e As EventArgs)
+    Private Sub frmNewPANForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim intLeft As Int16
         Dim intTop As Int16
 
