@@ -38,7 +38,7 @@ Permission:
         ' the fixed "yyyy-yyyy" form. An earlier year returns with no message.
         If frmAssesseeIndex.cboFY.Text >= "2026-2027" Then
             Dim frmTDSNew As New frmForm140_26Q
-            frmTDSNew.MdiParent = Me.MdiParent
+            frmTDSNew.MdiParent = Me
             ' Both assessee numbers are set before Show(), so the form already has them when its
             ' Load handling runs.
             frmTDSNew.lblAssesseeNo.Text = lnAssesseeNo
@@ -53,7 +53,7 @@ Permission:
 [ReadOnly]:
         If frmAssesseeIndex.cboFY.Text >= "2026-2027" Then
             Dim frmTDSNew As New frmForm140_26Q
-            frmTDSNew.MdiParent = Me.MdiParent
+            frmTDSNew.MdiParent = Me
             frmTDSNew.lblAssesseeNo.Text = lnAssesseeNo
             frmTDSNew.lblOldAssesseeNo.Text = frmAssesseeIndex.lblOldAssesseeNo.Text
             frmTDSNew.Show()
@@ -81,13 +81,16 @@ Permission:
         frmTDSOptions.BringToFront()
     End Sub
     Public Sub ChallancumReturn26QBToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        frmForm141.MdiParent = Me
+        frmForm141.Show()
+        frmForm141.BringToFront()
     End Sub
     Public Sub Form24G_137ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Form24G_137ToolStripMenuItem.Click
         ' Opens without consulting GetModulePermission; only the financial-year gate applies, and
         ' earlier years return silently.
         If frmAssesseeIndex.cboFY.Text >= "2026-2027" Then
             Dim frmTDSNew As New frmForm137_24G
-            frmTDSNew.MdiParent = Me.MdiParent
+            frmTDSNew.MdiParent = Me
             frmTDSNew.lblAssesseeNo.Text = lnAssesseeNo
             frmTDSNew.lblOldAssesseeNo.Text = frmAssesseeIndex.lblOldAssesseeNo.Text
             frmTDSNew.Show()
@@ -142,7 +145,7 @@ Permission:
             End If
         Else
             Dim frm16ANew As New frmForm131_16A
-            frm16ANew.MdiParent = Me.MdiParent
+            frm16ANew.MdiParent = Me
             frm16ANew.lblAssesseeNo.Text = lnAssesseeNo
             frm16ANew.Show()
             frm16ANew.BringToFront()
@@ -151,14 +154,14 @@ Permission:
         ' Reached for "Yes" and any unrecognised permission value. The Else branch above covers
         ' Admin users and the case where security is switched off.
         Dim frm16ANew2 As New frmForm131_16A
-        frm16ANew2.MdiParent = Me.MdiParent
+        frm16ANew2.MdiParent = Me
         frm16ANew2.lblAssesseeNo.Text = lnAssesseeNo
         frm16ANew2.Show()
         frm16ANew2.BringToFront()
         Exit Sub
 [ReadOnly]:
         Dim frm16ANew1 As New frmForm131_16A
-        frm16ANew1.MdiParent = Me.MdiParent
+        frm16ANew1.MdiParent = Me
         frm16ANew1.lblAssesseeNo.Text = lnAssesseeNo
         frm16ANew1.Show()
         frm16ANew1.BringToFront()
@@ -198,21 +201,21 @@ Permission:
             End If
         Else
             Dim frm27DNew As New frmForm133_27D
-            frm27DNew.MdiParent = Me.MdiParent
+            frm27DNew.MdiParent = Me
             frm27DNew.lblAssesseeNo.Text = lnAssesseeNo
             frm27DNew.Show()
             frm27DNew.BringToFront()
             Exit Sub
         End If
         Dim frm27DNew2 As New frmForm133_27D
-        frm27DNew2.MdiParent = Me.MdiParent
+        frm27DNew2.MdiParent = Me
         frm27DNew2.lblAssesseeNo.Text = lnAssesseeNo
         frm27DNew2.Show()
         frm27DNew2.BringToFront()
         Exit Sub
 [ReadOnly]:
         Dim frm27DNew1 As New frmForm133_27D
-        frm27DNew1.MdiParent = Me.MdiParent
+        frm27DNew1.MdiParent = Me
         frm27DNew1.lblAssesseeNo.Text = lnAssesseeNo
         frm27DNew1.Show()
         frm27DNew1.BringToFront()

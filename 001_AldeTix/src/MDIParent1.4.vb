@@ -282,7 +282,7 @@ Private Sub KnowYourJurisdictionalAOToolStripMenuItem7_Click(ByVal sender As Obj
             If strModulePermission = "Yes" Then
                 Dim frmUserManagement As New frmUserManagement
                 ' The new form is given this form's own MDI parent, not this form.
-                frmUserManagement.MdiParent = Me.MdiParent
+                frmUserManagement.MdiParent = Me
                 frmUserManagement.lblAssesseeNo.Text = lnAssesseeNo
                 frmUserManagement.Show()
                 frmUserManagement.BringToFront()
@@ -292,14 +292,14 @@ Private Sub KnowYourJurisdictionalAOToolStripMenuItem7_Click(ByVal sender As Obj
             ElseIf strModulePermission = "Read Only" Then
             Else
                 Dim frmUserManagement As New frmUserManagement
-                frmUserManagement.MdiParent = Me.MdiParent
+                frmUserManagement.MdiParent = Me
                 frmUserManagement.lblAssesseeNo.Text = lnAssesseeNo
                 frmUserManagement.Show()
                 frmUserManagement.BringToFront()
             End If
         Else
             Dim frmUserManagement As New frmUserManagement
-            frmUserManagement.MdiParent = Me.MdiParent
+            frmUserManagement.MdiParent = Me
             frmUserManagement.lblAssesseeNo.Text = lnAssesseeNo
             frmUserManagement.Show()
             frmUserManagement.BringToFront()

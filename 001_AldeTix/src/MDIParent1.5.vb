@@ -113,7 +113,7 @@ Partial Public Class MDIParent1
                 ' A new instance is created on every click, so several certificate windows can be
                 ' open. Read-only restrictions apply only to the window created in that branch.
                 Dim frmSalaryCert16 As New frmForm130_16
-                frmSalaryCert16.MdiParent = Me.MdiParent
+                frmSalaryCert16.MdiParent = Me
                 frmSalaryCert16.lblAssesseeNo.Text = lnAssesseeNo
                 frmSalaryCert16.Show()
                 frmSalaryCert16.BringToFront()
@@ -122,7 +122,7 @@ Partial Public Class MDIParent1
                 Exit Sub
             ElseIf strPermi = "Read Only" Then
                 Dim frmSalaryCert16 As New frmForm130_16
-                frmSalaryCert16.MdiParent = Me.MdiParent
+                frmSalaryCert16.MdiParent = Me
                 frmSalaryCert16.lblAssesseeNo.Text = lnAssesseeNo
                 frmSalaryCert16.Show()
                 frmSalaryCert16.BringToFront()
@@ -136,14 +136,14 @@ Partial Public Class MDIParent1
                 frmSalaryCert16.btnSave.Enabled = False
             Else
                 Dim frmSalaryCert16 As New frmForm130_16
-                frmSalaryCert16.MdiParent = Me.MdiParent
+                frmSalaryCert16.MdiParent = Me
                 frmSalaryCert16.lblAssesseeNo.Text = lnAssesseeNo
                 frmSalaryCert16.Show()
                 frmSalaryCert16.BringToFront()
             End If
         Else
             Dim frmSalaryCert16 As New frmForm130_16
-            frmSalaryCert16.MdiParent = Me.MdiParent
+            frmSalaryCert16.MdiParent = Me
             frmSalaryCert16.lblAssesseeNo.Text = lnAssesseeNo
             frmSalaryCert16.Show()
             frmSalaryCert16.BringToFront()
@@ -177,7 +177,7 @@ Partial Public Class MDIParent1
             If strPermi = "Yes" Then
                 ' frmChallan280 is the default form instance, so repeated clicks reuse one window
                 ' and overwrite its assessee label.
-                frmChallan280.MdiParent = Me.MdiParent
+                frmChallan280.MdiParent = Me
 
                 frmChallan280.lblAssesseeNo.Text = lnAssesseeNo
                 frmChallan280.Show()
@@ -187,7 +187,7 @@ Partial Public Class MDIParent1
                 MsgBox("You don't have permission for Challan(s) / Challan Register. Contact your Admin User of e-TDS Software", MsgBoxStyle.Information)
                 Exit Sub
             ElseIf strPermi = "Read Only" Then
-                frmChallan280.MdiParent = Me.MdiParent
+                frmChallan280.MdiParent = Me
                 frmChallan280.lblAssesseeNo.Text = lnAssesseeNo
                 frmChallan280.Show()
                 frmChallan280.BringToFront()
@@ -203,14 +203,14 @@ Partial Public Class MDIParent1
                 frmChallan280.btnPrintCheque.Enabled = False
                 frmChallan280.btnRefresh.Enabled = False
             Else
-                frmChallan280.MdiParent = Me.MdiParent
+                frmChallan280.MdiParent = Me
                 frmChallan280.lblAssesseeNo.Text = lnAssesseeNo
                 frmChallan280.Show()
                 frmChallan280.BringToFront()
 
             End If
         Else
-            frmChallan280.MdiParent = Me.MdiParent
+            frmChallan280.MdiParent = Me
 
             frmChallan280.lblAssesseeNo.Text = lnAssesseeNo
             frmChallan280.Show()
@@ -226,7 +226,7 @@ Partial Public Class MDIParent1
             strPermi = GetModulePermission("Challan(s) / Challan Register")
 
             If strPermi = "Yes" Then
-                frmChallan281.MdiParent = Me.MdiParent
+                frmChallan281.MdiParent = Me
 
 
                 frmChallan281.lblAssesseeNo.Text = lnAssesseeNo
@@ -236,7 +236,7 @@ Partial Public Class MDIParent1
                 MsgBox("You don't have permission for Challan(s) / Challan Register. Contact your Admin User of e-TDS Software", MsgBoxStyle.Information)
                 Exit Sub
             ElseIf strPermi = "Read Only" Then
-                frmChallan281.MdiParent = Me.MdiParent
+                frmChallan281.MdiParent = Me
 
 
                 frmChallan281.lblAssesseeNo.Text = lnAssesseeNo
@@ -253,7 +253,7 @@ Partial Public Class MDIParent1
                 frmChallan281.btnPrintCheque.Enabled = False
                 frmChallan281.btnRefresh.Enabled = False
             Else
-                frmChallan281.MdiParent = Me.MdiParent
+                frmChallan281.MdiParent = Me
 
 
                 frmChallan281.lblAssesseeNo.Text = lnAssesseeNo
@@ -261,7 +261,7 @@ Partial Public Class MDIParent1
                 frmChallan281.BringToFront()
             End If
         Else
-            frmChallan281.MdiParent = Me.MdiParent
+            frmChallan281.MdiParent = Me
 
 
             frmChallan281.lblAssesseeNo.Text = lnAssesseeNo
@@ -283,7 +283,7 @@ Partial Public Class MDIParent1
             If strPermi = "Yes" Then
                 'Form 61A - AIR Return
                 Dim frmAIRForm As New frmForm61ANew
-                frmAIRForm.MdiParent = Me.MdiParent
+                frmAIRForm.MdiParent = Me
                 frmAIRForm.lblAssesseeNo.Text = lnAssesseeNo
                 frmAIRForm.Show()
                 frmAIRForm.BringToFront()
@@ -297,7 +297,7 @@ On Error Resume Next
 
             Else
                 Dim frmAIRForm As New frmForm61ANew
-                frmAIRForm.MdiParent = Me.MdiParent
+                frmAIRForm.MdiParent = Me
                 frmAIRForm.lblAssesseeNo.Text = lnAssesseeNo
                 frmAIRForm.Show()
                 frmAIRForm.BringToFront()
@@ -305,7 +305,7 @@ On Error Resume Next
         Else
             'Form 61A - AIR Return
             Dim frmAIRForm As New frmForm61ANew
-            frmAIRForm.MdiParent = Me.MdiParent
+            frmAIRForm.MdiParent = Me
             frmAIRForm.lblAssesseeNo.Text = lnAssesseeNo
             frmAIRForm.Show()
             frmAIRForm.BringToFront()
@@ -351,7 +351,7 @@ On Error Resume Next
                 Dim frm27Q As New frmForm144_27Q
 
 
-                frm27Q.MdiParent = Me.MdiParent
+                frm27Q.MdiParent = Me
                 frm27Q.lblAssesseeNo.Text = lnAssesseeNo
                 ' The old assessee number is copied from the assessee index window, so that window
                 ' must already exist when this runs.
@@ -363,7 +363,7 @@ On Error Resume Next
                 Exit Sub
             ElseIf strPermi = "Read Only" Then
                 Dim frm27Q As New frmForm144_27Q
-                frm27Q.MdiParent = Me.MdiParent
+                frm27Q.MdiParent = Me
                 frm27Q.lblAssesseeNo.Text = lnAssesseeNo
                 frm27Q.lblOldAssesseeNo.Text = frmAssesseeIndex.lblOldAssesseeNo.Text
                 frm27Q.Show()
@@ -384,7 +384,7 @@ On Error Resume Next
 
             Else
                 Dim frm27Q As New frmForm144_27Q
-                frm27Q.MdiParent = Me.MdiParent
+                frm27Q.MdiParent = Me
                 frm27Q.lblAssesseeNo.Text = lnAssesseeNo
                 frm27Q.lblOldAssesseeNo.Text = frmAssesseeIndex.lblOldAssesseeNo.Text
                 frm27Q.Show()
@@ -395,7 +395,7 @@ On Error Resume Next
             ' This is reached when security is off or the user is "Admin": the form opens with
             ' editable grids and every button enabled.
             Dim frm27Q As New frmForm144_27Q
-            frm27Q.MdiParent = Me.MdiParent
+            frm27Q.MdiParent = Me
             frm27Q.lblAssesseeNo.Text = lnAssesseeNo
             frm27Q.lblOldAssesseeNo.Text = frmAssesseeIndex.lblOldAssesseeNo.Text
             frm27Q.Show()

@@ -12,7 +12,7 @@ Partial Public Class frmApplicationSetting
     Inherits System.Windows.Forms.Form
 
     Private Sub frmApplicationSetting_Load(ByVal sender As System.Object, _
-    ByVal e As System.EventArgs)
+    ByVal e As System.EventArgs) Handles MyBase.Load
         ' Any failing lookup or conversion is skipped, and loading goes on with the control's
         ' existing value.
         On Error Resume Next

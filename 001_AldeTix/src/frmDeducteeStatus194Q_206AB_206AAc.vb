@@ -3,6 +3,14 @@ Imports FarPoint.Win.Spread
 Imports Microsoft.Office.Interop
 
 Public Class frmDeducteeStatus194Q_206AB_206AAc
+
+    Public Sub New()
+        InitializeComponent()
+        ' Made an MDI child before its window exists: Load's own MdiParent line then changes
+        ' nothing (under Mono, changing it while the window is being shown may never return).
+        Me.MdiParent = MDIParent1
+    End Sub
+
     Dim blnFormchange As Boolean = False
     Dim ln206AssesseeNo As Long
     Private Sub frmDeducteeStatus194Q_206AB_206AAc_Load(sender As Object, e As EventArgs) Handles Me.Load

@@ -4,6 +4,14 @@ Imports FarPoint.Win.Spread
 ''' sprReport_Sheet1, from scratch.
 ''' </summary>
 Public Class frmETDCorporateReport
+
+    Public Sub New()
+        InitializeComponent()
+        ' Made an MDI child before its window exists: Load's own MdiParent line then changes
+        ' nothing (under Mono, changing it while the window is being shown may never return).
+        Me.MdiParent = MDIParent1
+    End Sub
+
     ''' <summary>
     ''' Index 2 only lists deductees. The detail appears once a name is picked. Index -1 does
     ''' nothing.

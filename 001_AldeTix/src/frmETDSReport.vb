@@ -8,6 +8,9 @@ Partial Public Class frmETDSReport
     Public Sub New()
         ' This call is required by the Windows Form Designer.
         InitializeComponent()
+        ' Made an MDI child before its window exists: Load's own MdiParent line then changes
+        ' nothing (under Mono, changing it while the window is being shown may never return).
+        Me.MdiParent = MDIParent1
 
         ' Add any initialization after the InitializeComponent() call.
     End Sub

@@ -3,6 +3,14 @@
 ''' frmAssesseeIndex and printed through the FileTransferApp report.
 ''' </summary>
 Public Class frmFileTransferApplication
+
+    Public Sub New()
+        InitializeComponent()
+        ' Made an MDI child before its window exists: Load's own MdiParent line then changes
+        ' nothing (under Mono, changing it while the window is being shown may never return).
+        Me.MdiParent = MDIParent1
+    End Sub
+
     Private blnMarginChange As Boolean
 
     Private Sub btnPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreview.Click

@@ -30,6 +30,9 @@ Partial Public Class frmForm123_12BABulk
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        ' Made an MDI child before its window exists: Load's own MdiParent line then changes
+        ' nothing (under Mono, changing it while the window is being shown may never return).
+        Me.MdiParent = MDIParent1
     End Sub
 
     'Form overrides dispose to clean up the component list.

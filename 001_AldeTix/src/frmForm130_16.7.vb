@@ -200,7 +200,7 @@ err_Handler:
         Resume NormalExit
     End Sub
 #End Region
-   Private Sub frmForm130_16_Load(sender As Object, e As EventArgs)
+   Private Sub frmForm130_16_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         On Error GoTo err_Handler
 
         Dim intLeft As Short

@@ -2,7 +2,7 @@ Imports FarPoint.Win.Spread
 Partial Public Class frmForm131_16A
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmForm131_16A_Load(sender As Object, e As EventArgs)
+    Private Sub frmForm131_16A_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim lngLeft As Short, lngTop As Short
         On Error GoTo Err_Handler
 

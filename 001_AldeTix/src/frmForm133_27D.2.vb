@@ -2,7 +2,7 @@ Imports FarPoint.Win.Spread
 Partial Public Class frmForm133_27D
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmForm133_27D_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmForm133_27D_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim iLeft As Int16
         Dim iTop As Int16
         On Error GoTo ErrPart

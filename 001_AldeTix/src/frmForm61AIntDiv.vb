@@ -1,4 +1,12 @@
 Public Class frmForm61AIntDiv
+
+    Public Sub New()
+        InitializeComponent()
+        ' Made an MDI child before its window exists: Load's own MdiParent line then changes
+        ' nothing (under Mono, changing it while the window is being shown may never return).
+        Me.MdiParent = MDIParent1
+    End Sub
+
     Dim strAnnexureApplicable As String
     Dim intForm61AId As Integer
     Dim filePath As String

@@ -5,6 +5,14 @@
 ''' current assessee's details.
 ''' </summary>
 Public Class frmNSDLQuickLinks
+
+    Public Sub New()
+        InitializeComponent()
+        ' Made an MDI child before its window exists: Load's own MdiParent line then changes
+        ' nothing (under Mono, changing it while the window is being shown may never return).
+        Me.MdiParent = MDIParent1
+    End Sub
+
     Private Sub lblLoginTanAccount_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lblLoginTanAccount.LinkClicked
         Dim IE As Object
         Dim C As Integer

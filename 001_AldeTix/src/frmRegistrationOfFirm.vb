@@ -1,6 +1,14 @@
 Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.Shared
 Public Class frmRegistrationOfFirm
+
+    Public Sub New()
+        InitializeComponent()
+        ' Made an MDI child before its window exists: Load's own MdiParent line then changes
+        ' nothing (under Mono, changing it while the window is being shown may never return).
+        Me.MdiParent = MDIParent1
+    End Sub
+
     ''' <summary>
     ''' Becomes True once either margin box changes after the form has loaded. Print and Preview
     ''' then write the margins back under "FirmRegistration".

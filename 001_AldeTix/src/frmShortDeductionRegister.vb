@@ -5,6 +5,14 @@ Imports FarPoint.Win.Spread.CellType
 ''' The hidden column 0 holds each row's database ID.
 ''' </summary>
 Public Class frmShortDeductionRegister
+
+    Public Sub New()
+        InitializeComponent()
+        ' Made an MDI child before its window exists: Load's own MdiParent line then changes
+        ' nothing (under Mono, changing it while the window is being shown may never return).
+        Me.MdiParent = MDIParent1
+    End Sub
+
     Private Sub btnClose_Click(sender As System.Object, e As System.EventArgs) Handles btnClose.Click
         Me.Close()
     End Sub

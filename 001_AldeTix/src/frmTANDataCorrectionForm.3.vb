@@ -5,6 +5,14 @@ Imports CrystalDecisions.Shared
 Partial Public Class frmTANDataCorrectionForm
     Inherits System.Windows.Forms.Form
 
+    Public Sub New()
+        InitializeComponent()
+        ' Made an MDI child before its window exists: Load's own MdiParent line then changes
+        ' nothing (under Mono, changing it while the window is being shown may never return).
+        Me.MdiParent = MDIParent1
+    End Sub
+
+
     ''' <summary>
     ''' Copies every control value into the text object of the same name in ReportToView. It must
     ''' run after the .rpt file is loaded, so it only works when called from btnPrint_Click. Each
@@ -243,7 +251,7 @@ L1:
     ''' Sets up the form: defaults the place and date, copies the look of frmAssesseeIndex, loads
     ''' the stored margins and fills the pending list.
     ''' </summary>
-    Private Sub frmTANDataCorrectionForm_Load(sender As Object, e As EventArgs)
+    Private Sub frmTANDataCorrectionForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         On Error GoTo L1
 
         Me.MdiParent = MDIParent1

@@ -1,6 +1,14 @@
 Partial Public Class frmTDSCPCQuickLinks
     Inherits System.Windows.Forms.Form
 
+    Public Sub New()
+        InitializeComponent()
+        ' Made an MDI child before its window exists: Load's own MdiParent line then changes
+        ' nothing (under Mono, changing it while the window is being shown may never return).
+        Me.MdiParent = MDIParent1
+    End Sub
+
+
 
     Private Sub lblTaxPayerLogin_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lblTaxPayerLogin.LinkClicked
         On Error GoTo ErrorHandler
@@ -245,7 +253,7 @@ ErrorHandler:
 
     End Sub
 
-    Private Sub frmTDSCPCQuickLinks_Load(sender As Object, e As EventArgs)
+    Private Sub frmTDSCPCQuickLinks_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         On Error GoTo ErrorHandler
         Me.MdiParent = MDIParent1
         Me.BackColor = frmAssesseeIndex.BackColor

@@ -2,6 +2,14 @@ Imports System.IO
 
 Public Class frmTDSOptions
 
+    Public Sub New()
+        InitializeComponent()
+        ' Made an MDI child before its window exists: Load's own MdiParent line then changes
+        ' nothing (under Mono, changing it while the window is being shown may never return).
+        Me.MdiParent = MDIParent1
+    End Sub
+
+
     Private Sub frmTDSOptions_Load(sender As Object, e As EventArgs) Handles Me.Load
         Me.BackColor = frmAssesseeIndex.BackColor
         Me.MdiParent = MDIParent1

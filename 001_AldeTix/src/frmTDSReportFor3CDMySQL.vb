@@ -98,6 +98,9 @@ Partial Public Class frmTDSReportFor3CDMySQL
 
     Public Sub New()
         InitializeComponent()
+        ' Made an MDI child before its window exists: Load's own MdiParent line then changes
+        ' nothing (under Mono, changing it while the window is being shown never returns).
+        Me.MdiParent = MDIParent1
     End Sub
 
     'Form overrides dispose to clean up the component list.

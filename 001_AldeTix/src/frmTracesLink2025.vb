@@ -5,6 +5,14 @@ Imports Microsoft.Web.WebView2.WinForms
 ''' expired, then records its choice in one of the flags below and opens frmWebView2.
 ''' </summary>
 Public Class frmTracesLink2025
+
+    Public Sub New()
+        InitializeComponent()
+        ' Made an MDI child before its window exists: Load's own MdiParent line then changes
+        ' nothing (under Mono, changing it while the window is being shown may never return).
+        Me.MdiParent = MDIParent1
+    End Sub
+
     ''' <summary>
     ''' This form only ever sets these flags to True. Nothing here clears them, so a flag set by an
     ''' earlier click is still set later.

@@ -4,6 +4,14 @@ Imports CrystalDecisions.Shared
 Imports AldeTix.Connect
 
 Public Class frmVakalatnama
+
+    Public Sub New()
+        InitializeComponent()
+        ' Made an MDI child before its window exists: Load's own MdiParent line then changes
+        ' nothing (under Mono, changing it while the window is being shown may never return).
+        Me.MdiParent = MDIParent1
+    End Sub
+
     Dim blnMarginChange As Boolean
 
     ''' <summary>

@@ -1,0 +1,58 @@
+' The client list (frmAssesseeIndex) as the user drives it inside the running program.
+Public Class ClientListTests
+    Private Const Pan As String = "AAAPA1234A"
+
+    <Fact>
+    Public Sub AddSaveFindModifyDeleteADeductor()
+        Program.Start()
+        Sql("Delete From TDS_AssesseeInfo Where PAN='" & Pan & "'")
+        Dim count = Function() CInt(Sql("Select Count(*) From TDS_AssesseeInfo Where PAN='" & Pan & "'"))
+        Ui.Run(Sub()
+                   Dim list = DefaultForm("frmAssesseeIndex")
+                   Ctl(Of Button)(list, "btnAdd").PerformClick()
+                   Ctl(Of TextBox)(list, "txtPAN").Text = Pan
+                   Ctl(Of TextBox)(list, "txtTAN").Text = "MUMA12345B"
+                   Ctl(Of TextBox)(list, "txtFName").Text = "RAVI"
+                   Ctl(Of TextBox)(list, "txtLName").Text = "KUMAR"
+                   Ctl(Of TextBox)(list, "txtCity").Text = "PUNE"
+                   Ctl(Of Button)(list, "btnSave").PerformClick()
+               End Sub)
+        Assert.Equal(1, count())
+        Assert.Equal("RAVI KUMAR", CStr(Sql("Select Assessee_Name From TDS_AssesseeInfo Where PAN='" & Pan & "'")))
+
+        ' Find it by PAN: the search box and the search menu's PAN item.
+        Dim found = Ui.Run(Function()
+                               Dim list = DefaultForm("frmAssesseeIndex")
+                               Ctl(Of TextBox)(list, "txtSearch").Text = Pan
+                               Field(Of ToolStripMenuItem)(list, "PANToolStripMenuItem").PerformClick()
+                               Dim lst = Ctl(Of ListView)(list, "lstList")
+                               Return lst.Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToList()
+                           End Function)
+        Assert.Equal({"RAVI KUMAR"}, found)
+
+        ' Select it, modify the first name, save.
+        Ui.Run(Sub()
+                   Dim list = DefaultForm("frmAssesseeIndex")
+                   Dim lst = Ctl(Of ListView)(list, "lstList")
+                   lst.Items(0).Selected = True
+                   Click(lst)
+                   Assert.Equal("PUNE", Ctl(Of TextBox)(list, "txtCity").Text)
+                   Ctl(Of Button)(list, "btnModify").PerformClick()
+                   Ctl(Of TextBox)(list, "txtFName").Text = "RAVINDRA"
+                   Ctl(Of Button)(list, "btnSave").PerformClick()
+               End Sub)
+        Assert.Equal("RAVINDRA KUMAR", CStr(Sql("Select Assessee_Name From TDS_AssesseeInfo Where PAN='" & Pan & "'")))
+        Assert.Equal(1, count())
+
+        ' Delete it: the form asks first (answered Yes) and reports the deletion.
+        Ui.Messages.Clear()
+        Ui.Run(Sub()
+                   Dim list = DefaultForm("frmAssesseeIndex")
+                   Dim lst = Ctl(Of ListView)(list, "lstList")
+                   lst.Items(0).Selected = True
+                   Click(Ctl(Of PictureBox)(list, "picDelete"))
+               End Sub)
+        Assert.Equal(0, count())
+        Assert.Contains("Deleted Successfully", Ui.Messages)
+    End Sub
+End Class
