@@ -17,7 +17,7 @@ Partial Public Class frmOnlineUpload
 
     End Sub
 
-    Private Sub lnkRegistration_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkRegistration.LinkClicked
+    Private Sub lnkRegistration_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkRegistration.LinkClicked, lnkRegisterOnline.LinkClicked
         On Error Resume Next
 
         Call Shell("explorer https://www.tin-nsdl.com/etds-etcs/etd-onlineproc.php", AppWinStyle.MaximizedFocus)
