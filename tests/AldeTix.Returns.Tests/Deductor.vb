@@ -12,6 +12,9 @@ Public Module Deductor
 
     Public Function Selected() As Long
         Trace("start")
+        ' The program reads dates as day/month/year in the machine's culture (an Indian Windows
+        ' one): the UI thread the harness starts is given that culture, as such a machine would.
+        If Ui.DialogHandler Is Nothing Then Globalization.CultureInfo.DefaultThreadCurrentCulture = New Globalization.CultureInfo("en-IN")
         ' The start may also ask a free user to register (frmRegisterFreeLicense): it is closed
         ' unregistered, as the harness closes frmRegistrationNew.
         If Ui.DialogHandler Is Nothing Then System.Threading.Tasks.Task.Run(

@@ -1,0 +1,39 @@
+' Form 141 (26QB challan-cum-statement), opened by the main window's handler for it.
+Public Class Form141Tests
+    Private Shared Function Open() As Form
+        Dim main = DefaultForm("MDIParent1")
+        main.GetType().GetMethod("ChallancumReturn26QBToolStripMenuItem_Click").Invoke(main, New Object() {main, EventArgs.Empty})
+        Return DefaultForm("frmForm141")
+    End Function
+
+    <Fact>
+    Public Sub LateFee_IsTwoHundredADayCappedAtTheTax()
+        Deductor.Selected()
+        Ui.Messages.Clear()
+        Dim result = Ui.Run(Function()
+                                Dim f = Open()
+                                Ctl(Of MaskedTextBox)(f, "msk26QBduedate").Text = "30/06/2026"
+                                Ctl(Of MaskedTextBox)(f, "mskActualdate").Text = "10/07/2026"
+                                Ctl(Of TextBox)(f, "txtTDS").Text = "1500"
+                                Click(Ctl(Of Button)(f, "btnCalculatelatefees"))
+                                Return {Ctl(Of TextBox)(f, "txtDelayDays").Text, Ctl(Of TextBox)(f, "txtlatefees").Text, Ctl(Of TextBox)(f, "txtFee").Text}
+                            End Function)
+        Assert.Equal({"10", "2000", "1500"}, result)
+        Assert.Empty(Ui.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub MissingDates_GetTheFormsMessages()
+        Deductor.Selected()
+        Ui.Messages.Clear()
+        Ui.Run(Sub()
+                   Dim f = Open()
+                   Ctl(Of MaskedTextBox)(f, "msk26QBduedate").Text = ""
+                   Click(Ctl(Of Button)(f, "btnCalculatelatefees"))
+                   Ctl(Of MaskedTextBox)(f, "txtDepositDate").Text = ""
+                   Click(Ctl(Of Button)(f, "btnCalculateInterest"))
+               End Sub)
+        ' An emptied date box reads "  /  /", which the form takes for an invalid date.
+        Assert.Equal({"Please enter the due date/actual date of filing", "Invalid Date of Deposit"}, Ui.Messages)
+    End Sub
+End Class
