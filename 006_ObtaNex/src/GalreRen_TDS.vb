@@ -96,7 +96,9 @@ Partial Module GalreRen_TDS
     Public strSharedFolderPath As String = ""
     Public IsShortcutForNewYearCreated As String = ""
 
-    Private Declare Sub Sleep Lib "kernel32" (ByVal dwMilliseconds As Long)
+    Private Sub Sleep(ByVal dwMilliseconds As Long)
+        System.Threading.Thread.Sleep(CInt(dwMilliseconds))
+    End Sub
 
     Public Const FVUVersion As String = "9.5"
     Public Const FVUVersionPrev As String = "9.4"

@@ -160,7 +160,7 @@ Partial Public Class MDIParent1
         End If
     End Sub
 
-    Private Sub UpdateYourProfileInGalreRenOnlyForLicenseUserToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles UpdateYourProfileInGalreRenOnlyForLicenseUserToolStripMenuItem.Click
+    Private Sub UpdateYourProfileInGalreRenOnlyForLicenseUserToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles UpdateYourProfileInTaxProOnlyForLicenseUserToolStripMenuItem.Click
         ' There is no permission check and no MdiParent, so the profile form opens as its own
         ' top-level window for every user.
         frmUpdateProfile.Show()
@@ -217,7 +217,7 @@ Partial Public Class MDIParent1
         End If
     End Sub
 
-    Private Sub GalreRenSignatureUtility_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GalreRenSignatureUtility.Click
+    Private Sub GalreRenSignatureUtility_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TaxProSignatureUtility.Click
         ' ShowDialog makes the signature utility modal, and the main window takes no input until
         ' it closes. No permission check applies here.
         frmTDSSec194C.ShowDialog()

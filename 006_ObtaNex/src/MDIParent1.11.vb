@@ -377,7 +377,6 @@ Partial Public Class MDIParent1
                 frmChallan281.BringToFront()
                 frmChallan281.btnBankMaster.Enabled = False
                 frmChallan281.btnDelete.Enabled = False
-                frmChallan281.btnEPayment.Enabled = False
                 frmChallan281.btnEPaymentWeb.Enabled = False
                 frmChallan281.btnNew.Enabled = False
                 frmChallan281.btnPreview.Enabled = False

@@ -4,7 +4,7 @@ Partial Class MDIParent1
     Friend WithEvents ToolStripStatusLabel As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents StatusStrip As System.Windows.Forms.StatusStrip
     Friend WithEvents MenuStrip As System.Windows.Forms.MenuStrip
-    Friend WithEvents GalreRenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TaxProToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TDSTCSReturnToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Form24GToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Form24QToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

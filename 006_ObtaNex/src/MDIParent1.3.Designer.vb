@@ -6,8 +6,8 @@ Partial Class MDIParent1
     Friend WithEvents ImportLicenseFileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents RenewalRequestDetailsDownloadLicenseFileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents AboutGalreRenETDSToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents GalreRenBranchesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AboutTaxProETDSToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TaxProBranchesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents WhatsNewInFVUFVUChangesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents WhatsNewInNewVersionNewEnhancementsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TemplateToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
@@ -38,6 +38,6 @@ Partial Class MDIParent1
     Friend WithEvents Form15CBNewToolStripMenuItem10 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TDSReturnFileTemplateToolStripMenuItem10 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Form12BATemplateToolStripMenuItem7 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents UpdateYourProfileInGalreRenOnlyForLicenseUserToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents GalreRenSignatureUtility As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UpdateYourProfileInTaxProOnlyForLicenseUserToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TaxProSignatureUtility As System.Windows.Forms.ToolStripMenuItem
 End Class

@@ -134,12 +134,12 @@ Partial Public Class MDIParent1
         frmRenewalDetails.BringToFront()
     End Sub
 
-    Private Sub AboutGalreRenETDSToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutGalreRenETDSToolStripMenuItem.Click
+    Private Sub AboutGalreRenETDSToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutTaxProETDSToolStripMenuItem.Click
         frmAboutBox.ShowDialog()
         frmAboutBox.BringToFront()
     End Sub
 
-    Private Sub GalreRenBranchesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GalreRenBranchesToolStripMenuItem.Click
+    Private Sub GalreRenBranchesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TaxProBranchesToolStripMenuItem.Click
         On Error Resume Next
         Shell("explorer http://products.vendor.example/GalreRen/ContactUs.aspx", AppWinStyle.MaximizedFocus)
     End Sub

@@ -32,9 +32,8 @@ Imports ObtaNex.Form26QConsolidatedFileEntry
 
 
 
-Partial Module TaxPro_TDS
+Partial Module GalreRen_TDS
 
-    Public blnCancelprinting As Boolean
 
 
     Public Function EncodeStateForEpayment2(ByVal strState As String) As String
@@ -290,10 +289,10 @@ Partial Module TaxPro_TDS
                 If frmSheetPrintSettings.cboPaperSize.SelectedIndex <> -1 Then
                     ' The first field of the selected item is the paper name, and width and height
                     ' come from the text boxes through Val.
-                    sheet.PrintInfo.PaperSize = New PaperSize(frmSheetPrintSettings.cboPaperSize.Items(frmSheetPrintSettings.cboPaperSize.SelectedIndex)(0), Val(frmSheetPrintSettings.txtPaperWidth.Text), Val(frmSheetPrintSettings.txtPaperHeight.Text))
+                    sheet.PrintInfo.PaperSize = New System.Drawing.Printing.PaperSize(frmSheetPrintSettings.cboPaperSize.Items(frmSheetPrintSettings.cboPaperSize.SelectedIndex)(0), Val(frmSheetPrintSettings.txtPaperWidth.Text), Val(frmSheetPrintSettings.txtPaperHeight.Text))
                 Else
                     ' 827 by 1169 hundredths of an inch is A4, 8.27 by 11.69 inches.
-                    sheet.PrintInfo.PaperSize = New PaperSize(PaperKind.A4, 827, 1169)
+                    sheet.PrintInfo.PaperSize = New System.Drawing.Printing.PaperSize(PaperKind.A4, 827, 1169)
                 End If
             Else
                 sheet.PrintInfo.UseSmartPrint = True

@@ -18,7 +18,7 @@ Imports System.Runtime.InteropServices
 
 Imports System.Reflection.Missing
 Imports CrystalDecisions.CrystalReports.Engine
-Partial Module TaxPro_TDS
+Partial Module GalreRen_TDS
 
     ''' <summary>
     ''' Computes interest for late deduction (payment to deduction at 1%) and late deposit

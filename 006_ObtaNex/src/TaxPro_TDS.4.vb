@@ -8,7 +8,7 @@ Imports PELVINOR.License
 Imports RestSharp
 Imports Newtonsoft.Json
 Imports Newtonsoft.Json.Linq
-Module TaxPro_TDS
+Partial Module GalreRen_TDS
     ''' <summary>
     ''' Writes the active sheet as HTML and renames it to .xls, so the saved file holds HTML, not a
     ''' native workbook. The parameter is the grid itself, whatever its name suggests.

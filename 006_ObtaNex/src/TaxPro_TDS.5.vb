@@ -1,17 +1,7 @@
 Imports System.Data.SqlClient
 Imports MySql.Data.MySqlClient
 
-Partial Module TaxPro_TDS
-    Public strAccessLevel As String
-    Public blnEnablePasswordSecurity As Boolean
-    Public LicenseType As License_Type
-    Public blnETDSStandard As Boolean
-    Public blnETDSProfessional As Boolean
-    Public blnETDSCorporate As Boolean
-    Public strMySQLDBname As String
-    Public cnTPTDS As SqlConnection
-    Public cnTPTDSMySql As MySqlConnection
-    Public blnIsMySql As Boolean
+Partial Module GalreRen_TDS
 
     Public Function CheckTableExist(ByVal strTableName As String) As Boolean
         On Error GoTo L1

@@ -4,8 +4,7 @@ Imports System.Data.SqlClient
 Imports System.Data.OleDb
 Imports System.Net.Mail
 
-Partial Module TaxPro_TDS
-    Public lnAssesseeNo As Long
+Partial Module GalreRen_TDS
 
     Public Sub CheckSMSOptionTable()
         On Error GoTo ERR1

@@ -17,7 +17,7 @@ Imports OpenQA.Selenium.Chrome
 Imports System.Web
 
 
-Partial Module TaxPro_TDS
+Partial Module GalreRen_TDS
 
     ''' <summary>
     ''' Sets dblRate for one payment from the section code strSec, then the form, payee status,

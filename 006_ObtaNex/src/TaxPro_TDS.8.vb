@@ -1,10 +1,7 @@
 Imports System.Data.SqlClient
 Imports MySql.Data.MySqlClient
 
-Partial Module TaxPro_TDS
-    Public strAppLoginUserName As String
-    Public strMarkInvalidPANList As String
-    Public blnClient As Boolean
+Partial Module GalreRen_TDS
 
     ''' <summary>
     ''' Doubles single quotes so the value can sit inside a '...' literal. On MySQL, backslashes are

@@ -46,11 +46,9 @@ Imports System.Security.Permissions
 Imports System.Runtime.InteropServices
 Imports System.Runtime.InteropServices.Marshal
 
-Partial Module TaxPro_TDS
+Partial Module GalreRen_TDS
 
-    Public strRegConnectionString As String
 
-    Private Declare Sub Sleep Lib "kernel32" Alias "Sleep" (ByVal dwMilliseconds As Long)
     Public Enum License_Type
         DEMO_ACTIVE = 1
         DEMO_EXPIRED = 2
@@ -62,6 +60,8 @@ Partial Module TaxPro_TDS
         ETDS_STANDARD = 1
         ETDS_PROFESSIONAL = 2
         ETDS_CORPORATE = 5
+        ' Named by the 15G supplement's licence check; no licence carries it.
+        ETDS_UNLIMITED = 6
     End Enum
 
 

@@ -7,11 +7,7 @@ Imports System.Web
 Imports iTextSharp.text
 Imports System.IO.Compression
 
-Partial Module TaxPro_TDS
-    ''' <summary>
-    ''' This array is declared with no size, so it holds Nothing until some code assigns it.
-    ''' </summary>
-    Public strChallanAY() As String
+Partial Module GalreRen_TDS
 
     ''' <summary>
     ''' No return type is declared, so callers receive Object rather than String. A code not listed

@@ -129,6 +129,7 @@ Partial Public Class frmAssesseeIndex
             frm.BringToFront()
         End If
     End Sub
+
     ''' <summary>
     ''' Pressing Delete clears the state selection. SelectedIndex -1 leaves no item selected.
     ''' </summary>

@@ -586,5 +586,4 @@ Partial Public Class frmAssesseeIndex
             objMain.BringToFront()
         End If
     End Sub
-
 End Class

@@ -423,9 +423,9 @@ Err_:
     End Sub
 
     Private Sub TransferAssesseeToNewGalreRenITToolStripMenuItem_Click(sender As Object, e As EventArgs) _
-        Handles TransferAssesseeToNewGalreRenITToolStripMenuItem.Click
-        frmAddAssesseeToGalreRenIT.Show()
-        frmAddAssesseeToGalreRenIT.BringToFront()
+        Handles TransferAssesseeToNewTaxProITToolStripMenuItem.Click
+        frmAddAssesseeToTaxProIT.Show()
+        frmAddAssesseeToTaxProIT.BringToFront()
 
     End Sub
 

@@ -528,6 +528,6 @@ Partial Class frmAssesseeIndex
     Friend WithEvents TimerLastSeen As System.Windows.Forms.Timer
     Friend WithEvents bgWorkAutoUpdateChrome As System.ComponentModel.BackgroundWorker
     Friend WithEvents Label47 As System.Windows.Forms.Label
-    Friend WithEvents txtTracesTANID As System.Windows.Forms.TextBox
+    Friend WithEvents txtTracesTANID As New System.Windows.Forms.TextBox
     Friend WithEvents lnkNewTAXYear As System.Windows.Forms.LinkLabel
 End Class

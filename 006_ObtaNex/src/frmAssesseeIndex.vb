@@ -547,6 +547,7 @@ Err_Handler:
         End If
     End Sub
 
+
     ''' <summary>
     ''' Function keys work only without Ctrl or Alt. F3 and F12 go to the toolbar picture handlers,
     ''' and the rest go to the matching label handlers.

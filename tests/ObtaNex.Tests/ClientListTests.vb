@@ -1,0 +1,75 @@
+' The client list (frmAssesseeIndex) as the user drives it: add, find, modify and delete an
+' assessee through the form's own buttons and search menu.
+Public Class ClientListTests
+    Private Shared Function List() As Form
+        Return DefaultForm("frmAssesseeIndex")
+    End Function
+
+    Private Shared Sub Click(name As String)
+        Invoke(List(), name, List(), EventArgs.Empty)
+    End Sub
+
+    Private Shared Sub SetText(name As String, value As String)
+        Field(Of Control)(List(), name).Text = value
+    End Sub
+
+    ''' <summary>Selects the listed assessee whose number is given, as a click on the list does.</summary>
+    Private Shared Function SelectAssessee(assesseeNo As String) As Boolean
+        Dim lst = Field(Of ListView)(List(), "lstList")
+        For Each item As ListViewItem In lst.Items
+            item.Selected = (item.SubItems(2).Text = assesseeNo)
+        Next
+        If lst.SelectedItems.Count = 0 Then Return False
+        Click("lstList_Click")
+        Return True
+    End Function
+
+    <Fact>
+    Public Sub Assessee_IsAddedFoundModifiedAndDeleted()
+        Program.Start()
+        Dim pan = "ZQXPT" & (DateTime.Now.Ticks Mod 10000).ToString("0000") & "K"
+        Ui.Run(Sub()
+                   Click("btnAdd_Click")
+                   SetText("txtPAN", pan)
+                   SetText("txtTAN", "MUMZ12345Q")
+                   SetText("txtFName", "Test")
+                   SetText("txtLName", "Deductor")
+                   SetText("txtCity", "Pune")
+                   Click("btnSave_Click")
+               End Sub)
+        Dim no = CStr(Sql("Select AssesseeNo from TDS_AssesseeInfo where PAN='" & pan & "'"))
+        Assert.False(String.IsNullOrEmpty(no), "not saved; messages: " & String.Join(" | ", Ui.Messages))
+        Assert.Equal("Test Deductor", CStr(Sql("Select Assessee_Name from TDS_AssesseeInfo where AssesseeNo=" & no)))
+
+        ' Find: the search box with the PAN item of the search menu lists only that assessee.
+        Dim found = Ui.Run(Function()
+                               SetText("txtSearch", pan)
+                               Click("PANToolStripMenuItem_Click")
+                               Dim lst = Field(Of ListView)(List(), "lstList")
+                               Return lst.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(2).Text).ToList()
+                           End Function)
+        Assert.Equal({no}, found)
+
+        ' Modify: the selected assessee's city changes and is saved.
+        Ui.Run(Sub()
+                   Assert.True(SelectAssessee(no))
+                   Assert.Equal("Pune", Field(Of Control)(List(), "txtCity").Text)
+                   Click("btnModify_Click")
+                   SetText("txtCity", "Nagpur")
+                   Click("btnSave_Click")
+               End Sub)
+        Assert.Equal("Nagpur", CStr(Sql("Select City from TDS_AssesseeInfo where AssesseeNo=" & no)))
+
+        ' Delete: the form asks, and on Yes the assessee and its data go.
+        Ui.Messages.Clear()
+        Ui.Answers.Enqueue(DialogResult.Yes)
+        Ui.Run(Sub()
+                   Assert.True(SelectAssessee(no))
+                   Click("picDelete_Click")
+               End Sub)
+        Ui.Pump(500)
+        Assert.Contains("Do you want to Delete the Selected Assessee and all its related data from Database?", Ui.Messages)
+        Assert.Contains("Deleted Successfully", Ui.Messages)
+        Assert.Null(Sql("Select AssesseeNo from TDS_AssesseeInfo where AssesseeNo=" & no))
+    End Sub
+End Class
