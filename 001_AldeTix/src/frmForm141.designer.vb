@@ -410,7 +410,7 @@ Partial Class frmForm141
         '
         'picSellerMaster
         '
-        Me.picSellerMaster.BackgroundImage = Global.AldeTix.My.Resources.Resources.Salary
+        Me.picSellerMaster.BackgroundImage = My.Resources.Resources.Salary
         Me.picSellerMaster.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
         Me.picSellerMaster.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.picSellerMaster.Location = New System.Drawing.Point(911, 89)
@@ -423,7 +423,7 @@ Partial Class frmForm141
         '
         'picBuyerMaster
         '
-        Me.picBuyerMaster.BackgroundImage = Global.AldeTix.My.Resources.Resources.Salary
+        Me.picBuyerMaster.BackgroundImage = My.Resources.Resources.Salary
         Me.picBuyerMaster.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
         Me.picBuyerMaster.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.picBuyerMaster.Location = New System.Drawing.Point(257, 89)
