@@ -79,4 +79,23 @@ Public Class DeducteeMasterTests
         Assert.Equal("REPORT TRADERS", CStr(Sql("Select DeducteeName From TDS_DeducteeDetails Where FormNo='24Q' And PAN='" & Deductor.Pan & "' And AssesseeNo=" & no)))
         Assert.False(Ui.Run(Function() Ctl(Of GroupBox)(f, "grpAddDeducteeFromAssesseeIndex").Visible))
     End Sub
+
+    <Fact>
+    Public Sub DeleteDuplicatePANKeepsTheFirstNameOfEachPAN()
+        Dim no = Deductor.SelectIt()
+        Sql("Delete From TDS_DeducteeDetails Where AssesseeNo=" & no)
+        For Each name In {"ZUBIN DAS", "ASHA DAS", "MOHAN LAL"}
+            Sql("Insert Into TDS_DeducteeDetails (AssesseeNo, FormNo, DeducteeName, PAN) Values (" & no & ", '24Q', '" & name & "', '" & If(name.EndsWith("DAS"), "ABCPD1111D", "ABCPL2222L") & "')")
+        Next
+        Dim f = Master()
+        Ui.Messages.Clear()
+        Ui.Run(Sub() Field(Of ToolStripMenuItem)(f, "DeleteDuplicatePAN").PerformClick())
+        Assert.Equal(2L, CLng(Sql("Select Count(*) From TDS_DeducteeDetails Where AssesseeNo=" & no)))
+        Assert.Equal("ASHA DAS", CStr(Sql("Select DeducteeName From TDS_DeducteeDetails Where PAN='ABCPD1111D' And AssesseeNo=" & no)))
+
+        ' Nothing left to delete: said so, nothing deleted.
+        Ui.Run(Sub() Field(Of ToolStripMenuItem)(f, "DeleteDuplicatePAN").PerformClick())
+        Assert.Contains("No duplicate PAN found.", Ui.Messages)
+        Assert.Equal(2L, CLng(Sql("Select Count(*) From TDS_DeducteeDetails Where AssesseeNo=" & no)))
+    End Sub
 End Class
