@@ -36,4 +36,12 @@ Public Class Form141Tests
         ' An emptied date box reads "  /  /", which the form takes for an invalid date.
         Assert.Equal({"Please enter the due date/actual date of filing", "Invalid Date of Deposit"}, Ui.Messages)
     End Sub
+    <Fact>
+    Public Sub DemandPayment_IsHeldBackInTheDemo()
+        Deductor.Selected()
+        Ui.Messages.Clear()
+        Ui.Run(Sub() Click(Ctl(Of Button)(Open(), "btnDemandPayment")))
+        Assert.Single(Ui.Messages)
+        Assert.StartsWith("Demo Version Expired.Challan will be completly filled with master data for e-Payment.", Ui.Messages(0))
+    End Sub
 End Class
