@@ -18,6 +18,7 @@ Partial Class frmSalaryTDSComputation
         Me.picFVUError = New System.Windows.Forms.PictureBox()
         Me.grpDeductorInfo = New System.Windows.Forms.GroupBox()
         Me.Label32 = New System.Windows.Forms.Label()
+        Me.btnFillFromAssesseeIndex = New System.Windows.Forms.Button()
         Me.txtPRPAN = New System.Windows.Forms.TextBox()
         Me.Label62 = New System.Windows.Forms.Label()
         Me.btnCancelDeductor = New System.Windows.Forms.Button()
@@ -99,8 +100,17 @@ Partial Class frmSalaryTDSComputation
         Me.Deleterow = New System.Windows.Forms.ToolStripMenuItem()
         Me.sprErrorFile_Sheet1 = New FarPoint.Win.Spread.SheetView()
         Me.cbobrowser = New System.Windows.Forms.ComboBox()
+        Me.picHelp = New System.Windows.Forms.PictureBox()
+        Me.chkDeducteeListWithHiddenDeductee = New System.Windows.Forms.CheckBox()
+        Me.picViewReturn = New System.Windows.Forms.PictureBox()
+        Me.picDSCUtility = New System.Windows.Forms.PictureBox()
+        Me.picUploadReturn = New System.Windows.Forms.PictureBox()
+        Me.btnReports = New System.Windows.Forms.Button()
         Me.btnViewData = New System.Windows.Forms.Button()
         Me.mskPeriodTo = New System.Windows.Forms.MaskedTextBox()
+        Me.mskPeriodFrom = New System.Windows.Forms.MaskedTextBox()
+        Me.Label90 = New System.Windows.Forms.Label()
+        Me.Label91 = New System.Windows.Forms.Label()
         Me.picMaster = New System.Windows.Forms.PictureBox()
         Me.grpAddDeductee = New System.Windows.Forms.GroupBox()
         Me.mskLeavingDate = New System.Windows.Forms.MaskedTextBox()
@@ -158,6 +168,7 @@ Partial Class frmSalaryTDSComputation
         Me.ExportToExcelToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.UpdatePANAndStatusFromNameFromDeducteeMasterForSelectedTransactionToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.UpdatePANAndStatusFromNameFromDeducteeMasterForAllTransactionToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.UpdatePANVerificationFlagFromDeducteeMasterForWhichFlagIsNToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.sprTransDetails_Sheet1 = New FarPoint.Win.Spread.SheetView()
         Me.Panel2 = New System.Windows.Forms.Panel()
         Me.sprEntry = New FarPoint.Win.Spread.FpSpread()
@@ -189,7 +200,7 @@ Partial Class frmSalaryTDSComputation
         Me.Panel4 = New System.Windows.Forms.Panel()
         Me.sprChallan = New FarPoint.Win.Spread.FpSpread()
         Me.ContextMenuChallan = New System.Windows.Forms.ContextMenuStrip(Me.components)
-        Me.EPaymentToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.EPaymentToIncomeTaxPortalToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnuDownloadChallanFilefromDIT = New System.Windows.Forms.ToolStripMenuItem()
         Me.PreviewChallanToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.DeleteChallanToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -233,6 +244,7 @@ Partial Class frmSalaryTDSComputation
         Me.lbllUpdationMode = New System.Windows.Forms.Label()
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         Me.timerChallan = New System.Windows.Forms.Timer(Me.components)
+        Me.timFVUZip = New System.Windows.Forms.Timer(Me.components)
         Me.Panel1.SuspendLayout()
         CType(Me.picFVUError, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.grpDeductorInfo.SuspendLayout()
@@ -240,6 +252,10 @@ Partial Class frmSalaryTDSComputation
         CType(Me.sprErrorFile, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.ContextMenuFVUEr.SuspendLayout()
         CType(Me.sprErrorFile_Sheet1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.picHelp, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.picViewReturn, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.picDSCUtility, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.picUploadReturn, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.picMaster, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.grpAddDeductee.SuspendLayout()
         Me.Panel3.SuspendLayout()
@@ -265,8 +281,17 @@ Partial Class frmSalaryTDSComputation
         Me.Panel1.Controls.Add(Me.grpDeductorInfo)
         Me.Panel1.Controls.Add(Me.pnlFVUError)
         Me.Panel1.Controls.Add(Me.cbobrowser)
+        Me.Panel1.Controls.Add(Me.picHelp)
+        Me.Panel1.Controls.Add(Me.chkDeducteeListWithHiddenDeductee)
+        Me.Panel1.Controls.Add(Me.picViewReturn)
+        Me.Panel1.Controls.Add(Me.picDSCUtility)
+        Me.Panel1.Controls.Add(Me.picUploadReturn)
+        Me.Panel1.Controls.Add(Me.btnReports)
         Me.Panel1.Controls.Add(Me.btnViewData)
         Me.Panel1.Controls.Add(Me.mskPeriodTo)
+        Me.Panel1.Controls.Add(Me.mskPeriodFrom)
+        Me.Panel1.Controls.Add(Me.Label90)
+        Me.Panel1.Controls.Add(Me.Label91)
         Me.Panel1.Controls.Add(Me.picMaster)
         Me.Panel1.Controls.Add(Me.grpAddDeductee)
         Me.Panel1.Controls.Add(Me.lblStatus)
@@ -367,6 +392,7 @@ Partial Class frmSalaryTDSComputation
         'grpDeductorInfo
         '
         Me.grpDeductorInfo.Controls.Add(Me.Label32)
+        Me.grpDeductorInfo.Controls.Add(Me.btnFillFromAssesseeIndex)
         Me.grpDeductorInfo.Controls.Add(Me.txtPRPAN)
         Me.grpDeductorInfo.Controls.Add(Me.Label62)
         Me.grpDeductorInfo.Controls.Add(Me.btnCancelDeductor)
@@ -465,7 +491,16 @@ Partial Class frmSalaryTDSComputation
         Me.Label32.TabIndex = 107
         Me.Label32.Text = "Country/Region"
         '
+        'btnFillFromAssesseeIndex
         '
+        Me.btnFillFromAssesseeIndex.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnFillFromAssesseeIndex.Location = New System.Drawing.Point(73, 106)
+        Me.btnFillFromAssesseeIndex.Margin = New System.Windows.Forms.Padding(4)
+        Me.btnFillFromAssesseeIndex.Name = "btnFillFromAssesseeIndex"
+        Me.btnFillFromAssesseeIndex.Size = New System.Drawing.Size(220, 30)
+        Me.btnFillFromAssesseeIndex.TabIndex = 106
+        Me.btnFillFromAssesseeIndex.Text = "Fill From Assessee Index"
+        Me.btnFillFromAssesseeIndex.UseVisualStyleBackColor = True
         '
         'txtPRPAN
         '
@@ -1339,6 +1374,66 @@ Partial Class frmSalaryTDSComputation
         Me.cbobrowser.Size = New System.Drawing.Size(101, 28)
         Me.cbobrowser.TabIndex = 107
         Me.ToolTip1.SetToolTip(Me.cbobrowser, "Select to Download file from")
+        Me.picHelp.BackgroundImage = CType(resources.GetObject("picHelp.BackgroundImage"), System.Drawing.Image)
+        Me.picHelp.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
+        Me.picHelp.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.picHelp.Image = My.Resources.Resources.Help1
+        Me.picHelp.Location = New System.Drawing.Point(1346, 5)
+        Me.picHelp.Margin = New System.Windows.Forms.Padding(4)
+        Me.picHelp.Name = "picHelp"
+        Me.picHelp.Size = New System.Drawing.Size(33, 30)
+        Me.picHelp.TabIndex = 106
+        Me.picHelp.TabStop = False
+        Me.ToolTip1.SetToolTip(Me.picHelp, "Function key descriptions.")
+        Me.chkDeducteeListWithHiddenDeductee.AutoSize = True
+        Me.chkDeducteeListWithHiddenDeductee.Location = New System.Drawing.Point(515, 43)
+        Me.chkDeducteeListWithHiddenDeductee.Margin = New System.Windows.Forms.Padding(4)
+        Me.chkDeducteeListWithHiddenDeductee.Name = "chkDeducteeListWithHiddenDeductee"
+        Me.chkDeducteeListWithHiddenDeductee.Size = New System.Drawing.Size(261, 21)
+        Me.chkDeducteeListWithHiddenDeductee.TabIndex = 86
+        Me.chkDeducteeListWithHiddenDeductee.Text = "Employee List with Hidden Employee"
+        Me.chkDeducteeListWithHiddenDeductee.UseVisualStyleBackColor = True
+        Me.picViewReturn.BackgroundImage = CType(resources.GetObject("picViewReturn.BackgroundImage"), System.Drawing.Image)
+        Me.picViewReturn.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
+        Me.picViewReturn.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.picViewReturn.Location = New System.Drawing.Point(1092, 70)
+        Me.picViewReturn.Margin = New System.Windows.Forms.Padding(4)
+        Me.picViewReturn.Name = "picViewReturn"
+        Me.picViewReturn.Size = New System.Drawing.Size(39, 30)
+        Me.picViewReturn.TabIndex = 105
+        Me.picViewReturn.TabStop = False
+        Me.ToolTip1.SetToolTip(Me.picViewReturn, "View TDS Return Filed Details at e-Filing Portal")
+        Me.picDSCUtility.BackgroundImage = CType(resources.GetObject("picDSCUtility.BackgroundImage"), System.Drawing.Image)
+        Me.picDSCUtility.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
+        Me.picDSCUtility.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.picDSCUtility.Location = New System.Drawing.Point(1051, 70)
+        Me.picDSCUtility.Margin = New System.Windows.Forms.Padding(4)
+        Me.picDSCUtility.Name = "picDSCUtility"
+        Me.picDSCUtility.Size = New System.Drawing.Size(39, 30)
+        Me.picDSCUtility.TabIndex = 104
+        Me.picDSCUtility.TabStop = False
+        Me.ToolTip1.SetToolTip(Me.picDSCUtility, "DSC Management Utility for creating Signature File")
+        Me.picUploadReturn.BackgroundImage = CType(resources.GetObject("picUploadReturn.BackgroundImage"), System.Drawing.Image)
+        Me.picUploadReturn.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
+        Me.picUploadReturn.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.picUploadReturn.Location = New System.Drawing.Point(1009, 70)
+        Me.picUploadReturn.Margin = New System.Windows.Forms.Padding(4)
+        Me.picUploadReturn.Name = "picUploadReturn"
+        Me.picUploadReturn.Size = New System.Drawing.Size(39, 30)
+        Me.picUploadReturn.TabIndex = 103
+        Me.picUploadReturn.TabStop = False
+        Me.ToolTip1.SetToolTip(Me.picUploadReturn, "Upload TDS Statement at e-Filing Portal")
+        Me.btnReports.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.btnReports.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnReports.Location = New System.Drawing.Point(895, 70)
+        Me.btnReports.Margin = New System.Windows.Forms.Padding(4)
+        Me.btnReports.Name = "btnReports"
+        Me.btnReports.Size = New System.Drawing.Size(72, 28)
+        Me.btnReports.TabIndex = 102
+        Me.btnReports.Text = "&Reports"
+        Me.ToolTip1.SetToolTip(Me.btnReports, "This will show All Transaction having Payment Date between the Data Mention in F" &
+        "rom and To")
+        Me.btnReports.UseVisualStyleBackColor = True
         Me.btnViewData.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.btnViewData.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.btnViewData.Location = New System.Drawing.Point(804, 70)
@@ -1358,6 +1453,30 @@ Partial Class frmSalaryTDSComputation
         Me.mskPeriodTo.Name = "mskPeriodTo"
         Me.mskPeriodTo.Size = New System.Drawing.Size(106, 24)
         Me.mskPeriodTo.TabIndex = 100
+        Me.mskPeriodFrom.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.mskPeriodFrom.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.mskPeriodFrom.Location = New System.Drawing.Point(555, 71)
+        Me.mskPeriodFrom.Margin = New System.Windows.Forms.Padding(4)
+        Me.mskPeriodFrom.Mask = "##/##/####"
+        Me.mskPeriodFrom.Name = "mskPeriodFrom"
+        Me.mskPeriodFrom.Size = New System.Drawing.Size(106, 24)
+        Me.mskPeriodFrom.TabIndex = 99
+        Me.Label90.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label90.ForeColor = System.Drawing.Color.Purple
+        Me.Label90.Location = New System.Drawing.Point(663, 71)
+        Me.Label90.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label90.Name = "Label90"
+        Me.Label90.Size = New System.Drawing.Size(33, 25)
+        Me.Label90.TabIndex = 98
+        Me.Label90.Text = "To"
+        Me.Label91.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label91.ForeColor = System.Drawing.Color.Purple
+        Me.Label91.Location = New System.Drawing.Point(507, 73)
+        Me.Label91.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.Label91.Name = "Label91"
+        Me.Label91.Size = New System.Drawing.Size(53, 25)
+        Me.Label91.TabIndex = 97
+        Me.Label91.Text = "From"
         Me.picMaster.BackgroundImage = My.Resources.Resources.Salary
         Me.picMaster.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
         Me.picMaster.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
@@ -1961,7 +2080,7 @@ Partial Class frmSalaryTDSComputation
         'ContextMenuTDS
         '
         Me.ContextMenuTDS.ImageScalingSize = New System.Drawing.Size(20, 20)
-        Me.ContextMenuTDS.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.PrepareChallanForSelectedRecordToolStripMenuItem, Me.PrepareChallanForAllRecordToolStripMenuItem, Me.DeleteTransactionToolStripMenuItem, Me.DeleteAllTransactionToolStripMenuItem, Me.VerifyPANForSelectedQuarterToolStripMenuItem, Me.ClearChallanStatusForSelectedTransactionToolStripMenuItem, Me.PreviewPrintTableToolStripMenuItem, Me.ExportToExcelToolStripMenuItem, Me.UpdatePANAndStatusFromNameFromDeducteeMasterForSelectedTransactionToolStripMenuItem, Me.UpdatePANAndStatusFromNameFromDeducteeMasterForAllTransactionToolStripMenuItem})
+        Me.ContextMenuTDS.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.PrepareChallanForSelectedRecordToolStripMenuItem, Me.PrepareChallanForAllRecordToolStripMenuItem, Me.DeleteTransactionToolStripMenuItem, Me.DeleteAllTransactionToolStripMenuItem, Me.VerifyPANForSelectedQuarterToolStripMenuItem, Me.ClearChallanStatusForSelectedTransactionToolStripMenuItem, Me.PreviewPrintTableToolStripMenuItem, Me.ExportToExcelToolStripMenuItem, Me.UpdatePANAndStatusFromNameFromDeducteeMasterForSelectedTransactionToolStripMenuItem, Me.UpdatePANAndStatusFromNameFromDeducteeMasterForAllTransactionToolStripMenuItem, Me.UpdatePANVerificationFlagFromDeducteeMasterForWhichFlagIsNToolStripMenuItem})
         Me.ContextMenuTDS.Name = "ContextMenuTDS"
         Me.ContextMenuTDS.Size = New System.Drawing.Size(556, 364)
         '
@@ -2026,7 +2145,11 @@ Partial Class frmSalaryTDSComputation
         Me.UpdatePANAndStatusFromNameFromDeducteeMasterForAllTransactionToolStripMenuItem.Size = New System.Drawing.Size(555, 24)
         Me.UpdatePANAndStatusFromNameFromDeducteeMasterForAllTransactionToolStripMenuItem.Text = "Update PAN from Name from Deductee Master for All Transaction"
         '
+        'UpdatePANVerificationFlagFromDeducteeMasterForWhichFlagIsNToolStripMenuItem
         '
+        Me.UpdatePANVerificationFlagFromDeducteeMasterForWhichFlagIsNToolStripMenuItem.Name = "UpdatePANVerificationFlagFromDeducteeMasterForWhichFlagIsNToolStripMenuItem"
+        Me.UpdatePANVerificationFlagFromDeducteeMasterForWhichFlagIsNToolStripMenuItem.Size = New System.Drawing.Size(555, 24)
+        Me.UpdatePANVerificationFlagFromDeducteeMasterForWhichFlagIsNToolStripMenuItem.Text = "Update PAN Verification Flag from Deductee Master for which Flag is N"
         '
         '
         '
@@ -2972,15 +3095,15 @@ Partial Class frmSalaryTDSComputation
         'ContextMenuChallan
         '
         Me.ContextMenuChallan.ImageScalingSize = New System.Drawing.Size(20, 20)
-        Me.ContextMenuChallan.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EPaymentToolStripMenuItem, Me.mnuDownloadChallanFilefromDIT, Me.PreviewChallanToolStripMenuItem, Me.DeleteChallanToolStripMenuItem, Me.PreviewPrintTableToolStripMenuItem1, Me.ExportToExcelToolStripMenuItem1, Me.ReceivingBankMasterToolStripMenuItem, Me.RefreshReceivingBankDropdownToolStripMenuItem, Me.ViewBINDetailsToolStripMenuItem})
+        Me.ContextMenuChallan.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EPaymentToIncomeTaxPortalToolStripMenuItem, Me.mnuDownloadChallanFilefromDIT, Me.PreviewChallanToolStripMenuItem, Me.DeleteChallanToolStripMenuItem, Me.PreviewPrintTableToolStripMenuItem1, Me.ExportToExcelToolStripMenuItem1, Me.ReceivingBankMasterToolStripMenuItem, Me.RefreshReceivingBankDropdownToolStripMenuItem, Me.ViewBINDetailsToolStripMenuItem})
         Me.ContextMenuChallan.Name = "ContextMenuChallan"
         Me.ContextMenuChallan.Size = New System.Drawing.Size(342, 244)
         '
-        'EPaymentToolStripMenuItem
+        'EPaymentToIncomeTaxPortalToolStripMenuItem
         '
-        Me.EPaymentToolStripMenuItem.Name = "EPaymentToolStripMenuItem"
-        Me.EPaymentToolStripMenuItem.Size = New System.Drawing.Size(341, 24)
-        Me.EPaymentToolStripMenuItem.Text = "E-Payment to IncomeTax Portal"
+        Me.EPaymentToIncomeTaxPortalToolStripMenuItem.Name = "EPaymentToIncomeTaxPortalToolStripMenuItem"
+        Me.EPaymentToIncomeTaxPortalToolStripMenuItem.Size = New System.Drawing.Size(341, 24)
+        Me.EPaymentToIncomeTaxPortalToolStripMenuItem.Text = "E-Payment to IncomeTax Portal"
         '
         'mnuDownloadChallanFilefromDIT
         '
@@ -3652,7 +3775,9 @@ Partial Class frmSalaryTDSComputation
         '
         Me.timerChallan.Interval = 1000
         '
+        'timFVUZip
         '
+        Me.timFVUZip.Interval = 10000
         '
         '
         '
@@ -3682,6 +3807,10 @@ Partial Class frmSalaryTDSComputation
         CType(Me.sprErrorFile, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ContextMenuFVUEr.ResumeLayout(False)
         CType(Me.sprErrorFile_Sheet1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.picHelp, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.picViewReturn, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.picDSCUtility, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.picUploadReturn, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.picMaster, System.ComponentModel.ISupportInitialize).EndInit()
         Me.grpAddDeductee.ResumeLayout(False)
         Me.grpAddDeductee.PerformLayout()
@@ -3713,124 +3842,145 @@ Partial Class frmSalaryTDSComputation
         Me.DownloadChallanFileExternallyWithIEToolStripMenuItem.Name = "DownloadChallanFileExternallyWithIEToolStripMenuItem"
         Me.DownloadChallanFileExternallyWithIEToolStripMenuItem.Text = "Download Challan File Externally with IE"
         Me.ContextMenuChallan.Items.Add(Me.DownloadChallanFileExternallyWithIEToolStripMenuItem)
+        Me.EPaymentToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.EPaymentToolStripMenuItem.Name = "EPaymentToolStripMenuItem"
+        Me.EPaymentToolStripMenuItem.Text = "E-Payment"
+        Me.ContextMenuChallan.Items.Add(Me.EPaymentToolStripMenuItem)
+        Me.EPaymentWebbrowserToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.EPaymentWebbrowserToolStripMenuItem.Name = "EPaymentWebbrowserToolStripMenuItem"
+        Me.EPaymentWebbrowserToolStripMenuItem.Text = "E-Payment (Web Browser)"
+        Me.ContextMenuChallan.Items.Add(Me.EPaymentWebbrowserToolStripMenuItem)
+        Me.EPaymentChromeToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.EPaymentChromeToolStripMenuItem.Name = "EPaymentChromeToolStripMenuItem"
+        Me.EPaymentChromeToolStripMenuItem.Text = "E-Payment (Chrome)"
+        Me.ContextMenuChallan.Items.Add(Me.EPaymentChromeToolStripMenuItem)
+        Me.DownloadChallanFIleUsingChromeToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.DownloadChallanFIleUsingChromeToolStripMenuItem.Name = "DownloadChallanFIleUsingChromeToolStripMenuItem"
+        Me.DownloadChallanFIleUsingChromeToolStripMenuItem.Text = "Download Challan File using Chrome"
+        Me.ContextMenuChallan.Items.Add(Me.DownloadChallanFIleUsingChromeToolStripMenuItem)
+        Me.btnSalaryAnnexureOld = New System.Windows.Forms.Button()
+        Me.btnSalaryAnnexureOld.Name = "btnSalaryAnnexureOld"
+        Me.btnSalaryAnnexureOld.Location = New System.Drawing.Point(8, 8)
+        Me.btnSalaryAnnexureOld.Size = New System.Drawing.Size(40, 20)
+        Me.grpSaveTransaction.Controls.Add(Me.btnSalaryAnnexureOld)
         Me.Label32 = New System.Windows.Forms.Label()
         Me.Label32.Name = "Label32"
-        Me.Label32.Location = New System.Drawing.Point(8, 8)
+        Me.Label32.Location = New System.Drawing.Point(52, 8)
         Me.Label32.Size = New System.Drawing.Size(40, 20)
         Me.grpSaveTransaction.Controls.Add(Me.Label32)
         Me.Label34 = New System.Windows.Forms.Label()
         Me.Label34.Name = "Label34"
-        Me.Label34.Location = New System.Drawing.Point(52, 8)
+        Me.Label34.Location = New System.Drawing.Point(96, 8)
         Me.Label34.Size = New System.Drawing.Size(40, 20)
         Me.grpSaveTransaction.Controls.Add(Me.Label34)
         Me.Label36 = New System.Windows.Forms.Label()
         Me.Label36.Name = "Label36"
-        Me.Label36.Location = New System.Drawing.Point(96, 8)
+        Me.Label36.Location = New System.Drawing.Point(140, 8)
         Me.Label36.Size = New System.Drawing.Size(40, 20)
         Me.grpSaveTransaction.Controls.Add(Me.Label36)
         Me.Label40 = New System.Windows.Forms.Label()
         Me.Label40.Name = "Label40"
-        Me.Label40.Location = New System.Drawing.Point(140, 8)
+        Me.Label40.Location = New System.Drawing.Point(184, 8)
         Me.Label40.Size = New System.Drawing.Size(40, 20)
         Me.grpSaveTransaction.Controls.Add(Me.Label40)
         Me.Label41 = New System.Windows.Forms.Label()
         Me.Label41.Name = "Label41"
-        Me.Label41.Location = New System.Drawing.Point(184, 8)
+        Me.Label41.Location = New System.Drawing.Point(228, 8)
         Me.Label41.Size = New System.Drawing.Size(40, 20)
         Me.grpSaveTransaction.Controls.Add(Me.Label41)
         Me.Label44 = New System.Windows.Forms.Label()
         Me.Label44.Name = "Label44"
-        Me.Label44.Location = New System.Drawing.Point(228, 8)
+        Me.Label44.Location = New System.Drawing.Point(272, 8)
         Me.Label44.Size = New System.Drawing.Size(40, 20)
         Me.grpSaveTransaction.Controls.Add(Me.Label44)
         Me.Label45 = New System.Windows.Forms.Label()
         Me.Label45.Name = "Label45"
-        Me.Label45.Location = New System.Drawing.Point(272, 8)
+        Me.Label45.Location = New System.Drawing.Point(316, 8)
         Me.Label45.Size = New System.Drawing.Size(40, 20)
         Me.grpSaveTransaction.Controls.Add(Me.Label45)
         Me.Label48 = New System.Windows.Forms.Label()
         Me.Label48.Name = "Label48"
-        Me.Label48.Location = New System.Drawing.Point(316, 8)
+        Me.Label48.Location = New System.Drawing.Point(360, 8)
         Me.Label48.Size = New System.Drawing.Size(40, 20)
         Me.grpSaveTransaction.Controls.Add(Me.Label48)
         Me.Label54 = New System.Windows.Forms.Label()
         Me.Label54.Name = "Label54"
-        Me.Label54.Location = New System.Drawing.Point(360, 8)
+        Me.Label54.Location = New System.Drawing.Point(404, 8)
         Me.Label54.Size = New System.Drawing.Size(40, 20)
         Me.grpSaveTransaction.Controls.Add(Me.Label54)
         Me.Label55 = New System.Windows.Forms.Label()
         Me.Label55.Name = "Label55"
-        Me.Label55.Location = New System.Drawing.Point(404, 8)
+        Me.Label55.Location = New System.Drawing.Point(448, 8)
         Me.Label55.Size = New System.Drawing.Size(40, 20)
         Me.grpSaveTransaction.Controls.Add(Me.Label55)
         Me.Label56 = New System.Windows.Forms.Label()
         Me.Label56.Name = "Label56"
-        Me.Label56.Location = New System.Drawing.Point(448, 8)
+        Me.Label56.Location = New System.Drawing.Point(492, 8)
         Me.Label56.Size = New System.Drawing.Size(40, 20)
         Me.grpSaveTransaction.Controls.Add(Me.Label56)
         Me.cboAddressChange = New System.Windows.Forms.ComboBox()
         Me.cboAddressChange.Name = "cboAddressChange"
-        Me.cboAddressChange.Location = New System.Drawing.Point(492, 8)
+        Me.cboAddressChange.Location = New System.Drawing.Point(536, 8)
         Me.cboAddressChange.Size = New System.Drawing.Size(40, 20)
         Me.grpSaveTransaction.Controls.Add(Me.cboAddressChange)
         Me.cboPRChangeINAddress = New System.Windows.Forms.ComboBox()
         Me.cboPRChangeINAddress.Name = "cboPRChangeINAddress"
-        Me.cboPRChangeINAddress.Location = New System.Drawing.Point(536, 8)
+        Me.cboPRChangeINAddress.Location = New System.Drawing.Point(580, 8)
         Me.cboPRChangeINAddress.Size = New System.Drawing.Size(40, 20)
         Me.grpSaveTransaction.Controls.Add(Me.cboPRChangeINAddress)
         Me.txtAltEmail = New System.Windows.Forms.TextBox()
         Me.txtAltEmail.Name = "txtAltEmail"
-        Me.txtAltEmail.Location = New System.Drawing.Point(580, 8)
+        Me.txtAltEmail.Location = New System.Drawing.Point(624, 8)
         Me.txtAltEmail.Size = New System.Drawing.Size(40, 20)
         Me.grpSaveTransaction.Controls.Add(Me.txtAltEmail)
         Me.txtAltPhone = New System.Windows.Forms.TextBox()
         Me.txtAltPhone.Name = "txtAltPhone"
-        Me.txtAltPhone.Location = New System.Drawing.Point(624, 8)
+        Me.txtAltPhone.Location = New System.Drawing.Point(668, 8)
         Me.txtAltPhone.Size = New System.Drawing.Size(40, 20)
         Me.grpSaveTransaction.Controls.Add(Me.txtAltPhone)
         Me.txtAltSTD = New System.Windows.Forms.TextBox()
         Me.txtAltSTD.Name = "txtAltSTD"
-        Me.txtAltSTD.Location = New System.Drawing.Point(668, 8)
+        Me.txtAltSTD.Location = New System.Drawing.Point(712, 8)
         Me.txtAltSTD.Size = New System.Drawing.Size(40, 20)
         Me.grpSaveTransaction.Controls.Add(Me.txtAltSTD)
         Me.txtDDOCode = New System.Windows.Forms.TextBox()
         Me.txtDDOCode.Name = "txtDDOCode"
-        Me.txtDDOCode.Location = New System.Drawing.Point(712, 8)
+        Me.txtDDOCode.Location = New System.Drawing.Point(756, 8)
         Me.txtDDOCode.Size = New System.Drawing.Size(40, 20)
         Me.grpSaveTransaction.Controls.Add(Me.txtDDOCode)
         Me.txtDDORegNo = New System.Windows.Forms.TextBox()
         Me.txtDDORegNo.Name = "txtDDORegNo"
-        Me.txtDDORegNo.Location = New System.Drawing.Point(756, 8)
+        Me.txtDDORegNo.Location = New System.Drawing.Point(800, 8)
         Me.txtDDORegNo.Size = New System.Drawing.Size(40, 20)
         Me.grpSaveTransaction.Controls.Add(Me.txtDDORegNo)
         Me.txtPAOCode = New System.Windows.Forms.TextBox()
         Me.txtPAOCode.Name = "txtPAOCode"
-        Me.txtPAOCode.Location = New System.Drawing.Point(800, 8)
+        Me.txtPAOCode.Location = New System.Drawing.Point(844, 8)
         Me.txtPAOCode.Size = New System.Drawing.Size(40, 20)
         Me.grpSaveTransaction.Controls.Add(Me.txtPAOCode)
         Me.txtPAORegNo = New System.Windows.Forms.TextBox()
         Me.txtPAORegNo.Name = "txtPAORegNo"
-        Me.txtPAORegNo.Location = New System.Drawing.Point(844, 8)
+        Me.txtPAORegNo.Location = New System.Drawing.Point(888, 8)
         Me.txtPAORegNo.Size = New System.Drawing.Size(40, 20)
         Me.grpSaveTransaction.Controls.Add(Me.txtPAORegNo)
         Me.txtPRAltEmail = New System.Windows.Forms.TextBox()
         Me.txtPRAltEmail.Name = "txtPRAltEmail"
-        Me.txtPRAltEmail.Location = New System.Drawing.Point(888, 8)
+        Me.txtPRAltEmail.Location = New System.Drawing.Point(932, 8)
         Me.txtPRAltEmail.Size = New System.Drawing.Size(40, 20)
         Me.grpSaveTransaction.Controls.Add(Me.txtPRAltEmail)
         Me.txtPRAltPhone = New System.Windows.Forms.TextBox()
         Me.txtPRAltPhone.Name = "txtPRAltPhone"
-        Me.txtPRAltPhone.Location = New System.Drawing.Point(932, 8)
+        Me.txtPRAltPhone.Location = New System.Drawing.Point(976, 8)
         Me.txtPRAltPhone.Size = New System.Drawing.Size(40, 20)
         Me.grpSaveTransaction.Controls.Add(Me.txtPRAltPhone)
         Me.txtPRAltSTD = New System.Windows.Forms.TextBox()
         Me.txtPRAltSTD.Name = "txtPRAltSTD"
-        Me.txtPRAltSTD.Location = New System.Drawing.Point(976, 8)
+        Me.txtPRAltSTD.Location = New System.Drawing.Point(1020, 8)
         Me.txtPRAltSTD.Size = New System.Drawing.Size(40, 20)
         Me.grpSaveTransaction.Controls.Add(Me.txtPRAltSTD)
         Me.txtPRMobileNo = New System.Windows.Forms.TextBox()
         Me.txtPRMobileNo.Name = "txtPRMobileNo"
-        Me.txtPRMobileNo.Location = New System.Drawing.Point(1020, 8)
+        Me.txtPRMobileNo.Location = New System.Drawing.Point(1064, 8)
         Me.txtPRMobileNo.Size = New System.Drawing.Size(40, 20)
         Me.grpSaveTransaction.Controls.Add(Me.txtPRMobileNo)
     End Sub

@@ -7,7 +7,7 @@ Public Class OpenReturnTests
     <InlineData("lbl27Q1_Click", "frmNonSalaryNonResidence")>
     <InlineData("lbl27EQ1_Click", "frmNonSalaryTCS")>
     Public Sub QuarterLabel_OpensTheReturnForTheAssessee(label As String, form As String)
-        Dim no = NewAssessee("PNEZ12345Q")
+        Dim no = NewAssessee()
         Ui.Messages.Clear()
         Ui.Run(Sub() Click(List(), label))
         Ui.Pump(500)

@@ -10,9 +10,11 @@ Public Module Returns
     End Sub
 
     ''' <summary>Adds an assessee through the client list and selects it; returns its number.</summary>
-    Public Function NewAssessee(tan As String) As String
+    Public Function NewAssessee() As String
         Program.Start()
-        Dim pan = "ZQXPR" & (DateTime.Now.Ticks Mod 10000).ToString("0000") & "K"
+        Dim n = (DateTime.Now.Ticks \ 10000 Mod 100000).ToString("00000")
+        Dim pan = "ZQXPR" & n.Substring(1) & "K"
+        Dim tan = "PNEZ" & n & "Q"
         Ui.Run(Sub()
                    Click(List(), "btnAdd_Click")
                    Field(Of Control)(List(), "txtPAN").Text = pan
@@ -23,6 +25,7 @@ Public Module Returns
                    Click(List(), "btnSave_Click")
                End Sub)
         Dim no = CStr(Sql("Select AssesseeNo from TDS_AssesseeInfo where PAN='" & pan & "'"))
+        Assert.False(String.IsNullOrEmpty(no), "assessee not saved; messages: " & String.Join(" | ", Ui.Messages))
         Ui.Run(Sub()
                    Dim lst = Field(Of ListView)(List(), "lstList")
                    Field(Of Control)(List(), "txtSearch").Text = ""
