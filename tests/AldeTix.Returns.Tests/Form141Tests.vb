@@ -44,4 +44,23 @@ Public Class Form141Tests
         Assert.Single(Ui.Messages)
         Assert.StartsWith("Demo Version Expired.Challan will be completly filled with master data for e-Payment.", Ui.Messages(0))
     End Sub
+    <Fact>
+    Public Sub Save_StoresTheStatementForTheMonth()
+        Dim no = Deductor.Selected()
+        Try
+            Sql("Delete From `Form 26QB` Where AssesseeNo=" & no)
+        Catch
+        End Try
+        Ui.Messages.Clear()
+        Ui.Run(Sub()
+                   Dim f = Open()
+                   Ctl(Of ComboBox)(f, "cboMonth").SelectedIndex = 0
+                   Ctl(Of MaskedTextBox)(f, "txtTransfereePAN").Text = "AAAPB1111B"
+                   Ctl(Of MaskedTextBox)(f, "txtTransferorPAN").Text = "AAAPS2222S"
+                   Ctl(Of TextBox)(f, "txtTDS").Text = "50000"
+                   Click(Ctl(Of Button)(f, "btnSave"))
+               End Sub)
+        Assert.Equal({"Data Saved Successfully"}, Ui.Messages)
+        Assert.Equal("AAAPS2222S", CStr(Sql("Select TransferorPAN From `Form 26QB` Where AssesseeNo=" & no & " And TransfereePAN='AAAPB1111B'")))
+    End Sub
 End Class
