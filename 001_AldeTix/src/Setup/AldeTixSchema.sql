@@ -255,7 +255,7 @@ CREATE TABLE IF NOT EXISTS TDS_DeducteeDetails (
   DateTo text NULL,
   Date_of_Birth text NULL,
   DeducteeAddress text NULL,
-  DeducteeID bigint NULL,
+  DeducteeID text NULL,
   DeducteeName text NULL,
   DeducteePAN text NULL,
   DeducteeState text NULL,
