@@ -1,4 +1,4 @@
-' Shared steps of the return tests: an assessee made through the client list's own buttons, the
+' Shared steps of the return tests: an assessee set up in the database and found and selected in the client list, the
 ' returns opened by the client list's quarter labels, and the open child forms.
 Public Module Returns
     Public Function List() As Form
@@ -9,29 +9,21 @@ Public Module Returns
         Invoke(owner, name, owner, EventArgs.Empty)
     End Sub
 
-    ''' <summary>Adds an assessee through the client list and selects it; returns its number.</summary>
+    ''' <summary>An assessee (set up in the database), found and selected in the client list; returns its number.</summary>
     Public Function NewAssessee() As String
         Program.Start()
         Dim n = (DateTime.Now.Ticks \ 10000 Mod 100000).ToString("00000")
         Dim pan = "ZQXPR" & n.Substring(1) & "K"
-        Dim tan = "PNEZ" & n & "Q"
-        Ui.Run(Sub()
-                   Click(List(), "btnAdd_Click")
-                   Field(Of Control)(List(), "txtPAN").Text = pan
-                   Field(Of Control)(List(), "txtTAN").Text = tan
-                   Field(Of Control)(List(), "txtFName").Text = "Return"
-                   Field(Of Control)(List(), "txtLName").Text = "Deductor"
-                   Field(Of Control)(List(), "txtCity").Text = "Pune"
-                   Click(List(), "btnSave_Click")
-               End Sub)
+        Sql("Insert into TDS_AssesseeInfo (PAN, TAN, Assessee_Name, City) values ('" & pan & "', 'PNEZ" & n & "Q', 'Return Deductor', 'Pune')")
         Dim no = CStr(Sql("Select AssesseeNo from TDS_AssesseeInfo where PAN='" & pan & "'"))
-        Assert.False(String.IsNullOrEmpty(no), "assessee not saved; messages: " & String.Join(" | ", Ui.Messages))
         Ui.Run(Sub()
+                   Field(Of Control)(List(), "txtSearch").Text = pan
+                   Click(List(), "PANToolStripMenuItem_Click")
                    Dim lst = Field(Of ListView)(List(), "lstList")
-                   Field(Of Control)(List(), "txtSearch").Text = ""
                    For Each item As ListViewItem In lst.Items
                        item.Selected = (item.SubItems(2).Text = no)
                    Next
+                   Assert.True(lst.SelectedItems.Count = 1, "assessee not listed; messages: " & String.Join(" | ", Ui.Messages))
                    Click(List(), "lstList_Click")
                End Sub)
         Return no
