@@ -14,7 +14,11 @@ Public Class DeducteeMasterTests
     Private Shared Function Master() As Form
         Return Ui.Run(Function()
                           Click(Ctl(Of Control)(DefaultForm("frmAssesseeIndex"), "picMaster"))
-                          Return DefaultForm("frmDeducteeMaster")
+                          Dim f = DefaultForm("frmDeducteeMaster")
+                          ' Already open from an earlier test: an empty search lists what is saved now.
+                          Ctl(Of TextBox)(f, "txtSearch").Text = ""
+                          Click(Ctl(Of Control)(f, "picSearch"))
+                          Return f
                       End Function)
     End Function
 
