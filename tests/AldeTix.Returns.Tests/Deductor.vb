@@ -10,8 +10,8 @@ Public Module Deductor
         File.AppendAllText("/tmp/h7trace.log", DateTime.Now.ToString("HH:mm:ss ") & s & vbLf)
     End Sub
 
-    Public Function Selected() As Long
-        Trace("start")
+    Public Function Selected(<System.Runtime.CompilerServices.CallerMemberName> Optional test As String = "") As Long
+        Trace("start " & test)
         ' The program reads dates as day/month/year in the machine's culture (an Indian Windows
         ' one): the UI thread the harness starts is given that culture, as such a machine would.
         If Ui.DialogHandler Is Nothing Then Globalization.CultureInfo.DefaultThreadCurrentCulture = New Globalization.CultureInfo("en-IN")
@@ -74,7 +74,7 @@ Public Module Deductor
     Public Sub CloseChildren()
         Ui.Run(Sub()
                    For Each f In DefaultForm("MDIParent1").MdiChildren
-                       If f.Name <> "frmAssesseeIndex" Then f.Hide()
+                       If f.Name <> "frmAssesseeIndex" Then f.Dispose()
                    Next
                End Sub)
     End Sub
