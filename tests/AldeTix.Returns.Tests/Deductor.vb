@@ -6,12 +6,7 @@ Public Module Deductor
     Private no As Long
 
     ''' <summary>Starts the program, saves the deductor once and selects it in the client list.</summary>
-    Public Sub Trace(s As String)
-        File.AppendAllText("/tmp/h7trace.log", DateTime.Now.ToString("HH:mm:ss ") & s & vbLf)
-    End Sub
-
-    Public Function Selected(<System.Runtime.CompilerServices.CallerMemberName> Optional test As String = "") As Long
-        Trace("start " & test)
+    Public Function Selected() As Long
         ' The program reads dates as day/month/year in the machine's culture (an Indian Windows
         ' one): the UI thread the harness starts is given that culture, as such a machine would.
         If Ui.DialogHandler Is Nothing Then Globalization.CultureInfo.DefaultThreadCurrentCulture = New Globalization.CultureInfo("en-IN")
@@ -31,7 +26,6 @@ Public Module Deductor
                                    End Function
             End Sub)
         Program.Start()
-        Trace("started")
         If no = 0 Then
             Sql("Delete From TDS_AssesseeInfo Where PAN='" & Pan & "'")
             Ui.Run(Sub()
