@@ -53,7 +53,7 @@ Partial Public Class MDIParent1
 
                 ' This is the form's default instance, not a new one. A second menu click brings
                 ' the already-open window forward instead of opening another.
-                frmForm24QFY201819New.MdiParent = Me.MdiParent
+                frmForm24QFY201819New.MdiParent = Me
                 ' The assessee number is handed over through the label, and it is set before
                 ' Show(). The form's Load event runs inside the first Show() call, so Load can
                 ' only read values that are already set.
@@ -70,7 +70,7 @@ Partial Public Class MDIParent1
                 Return
 
             ElseIf strSecurityLevel = "Read Only" Then
-                frmForm24QFY201819New.MdiParent = Me.MdiParent
+                frmForm24QFY201819New.MdiParent = Me
                 frmForm24QFY201819New.lblAssesseeNo.Text = lnAssesseeNo
                 frmForm24QFY201819New.lblOldAssesseeNo.Text = frmAssesseeIndex.lblOldAssesseeNo.Text
                 frmForm24QFY201819New.cboPANList.SelectedIndex = 0
@@ -121,7 +121,7 @@ Partial Public Class MDIParent1
                 frmForm24QFY201819New.sprTDS_Sheet1.OperationMode = FarPoint.Win.Spread.OperationMode.ReadOnly
                 frmForm24QFY201819New.sprSalary_Sheet1.OperationMode = FarPoint.Win.Spread.OperationMode.ReadOnly
             Else
-                frmForm24QFY201819New.MdiParent = Me.MdiParent
+                frmForm24QFY201819New.MdiParent = Me
                 frmForm24QFY201819New.lblAssesseeNo.Text = lnAssesseeNo
                 frmForm24QFY201819New.lblOldAssesseeNo.Text = frmAssesseeIndex.lblOldAssesseeNo.Text
                 frmForm24QFY201819New.cboPANList.SelectedIndex = 0
@@ -129,7 +129,7 @@ Partial Public Class MDIParent1
                 frmForm24QFY201819New.BringToFront()
             End If
         Else
-            frmForm24QFY201819New.MdiParent = Me.MdiParent
+            frmForm24QFY201819New.MdiParent = Me
             frmForm24QFY201819New.lblAssesseeNo.Text = lnAssesseeNo
             frmForm24QFY201819New.lblOldAssesseeNo.Text = frmAssesseeIndex.lblOldAssesseeNo.Text
             frmForm24QFY201819New.cboPANList.SelectedIndex = 0
@@ -198,7 +198,7 @@ Partial Public Class MDIParent1
                 ' A fresh instance is built in every branch, so the restrictions from an earlier
                 ' read-only opening never carry over.
                 Dim frmForm16TRACESFY1819New As New frmForm16TRACESFY1819
-                frmForm16TRACESFY1819New.MdiParent = Me.MdiParent
+                frmForm16TRACESFY1819New.MdiParent = Me
                 frmForm16TRACESFY1819New.lblAssesseeNo.Text = lnAssesseeNo
                 frmForm16TRACESFY1819New.Show()
                 frmForm16TRACESFY1819New.BringToFront()
@@ -210,7 +210,7 @@ Partial Public Class MDIParent1
             ElseIf strSecurityLevel = "Read Only" Then
 
                 Dim frmForm16TRACESFY1819New As New frmForm16TRACESFY1819
-                frmForm16TRACESFY1819New.MdiParent = Me.MdiParent
+                frmForm16TRACESFY1819New.MdiParent = Me
                 frmForm16TRACESFY1819New.lblAssesseeNo.Text = lnAssesseeNo
                 frmForm16TRACESFY1819New.Show()
                 frmForm16TRACESFY1819New.BringToFront()
@@ -225,7 +225,7 @@ Partial Public Class MDIParent1
             Else
 
                 Dim frmForm16TRACESFY1819New As New frmForm16TRACESFY1819
-                frmForm16TRACESFY1819New.MdiParent = Me.MdiParent
+                frmForm16TRACESFY1819New.MdiParent = Me
                 frmForm16TRACESFY1819New.lblAssesseeNo.Text = lnAssesseeNo
                 frmForm16TRACESFY1819New.Show()
                 frmForm16TRACESFY1819New.BringToFront()
@@ -234,7 +234,7 @@ Partial Public Class MDIParent1
         Else
 
             Dim frmForm16TRACESFY1819New As New frmForm16TRACESFY1819
-            frmForm16TRACESFY1819New.MdiParent = Me.MdiParent
+            frmForm16TRACESFY1819New.MdiParent = Me
             frmForm16TRACESFY1819New.lblAssesseeNo.Text = lnAssesseeNo
             frmForm16TRACESFY1819New.Show()
             frmForm16TRACESFY1819New.BringToFront()
@@ -292,7 +292,7 @@ Partial Public Class MDIParent1
     Private Sub ToolStripMenuItem7_Click_2(sender As System.Object, e As System.EventArgs) Handles ToolStripMenuItem7.Click
         Dim frm15CC As New frmForm15CC
 
-        frm15CC.MdiParent = Me.MdiParent
+        frm15CC.MdiParent = Me
         frm15CC.lblAssesseeNo.Text = lnAssesseeNo
         frm15CC.Show()
         frm15CC.BringToFront()
@@ -311,7 +311,7 @@ Partial Public Class MDIParent1
             strSecurityLevel = GetModulePermission("Challan(s) / Challan Register")
 
             If strSecurityLevel = "Yes" Then
-                frmChallan280.MdiParent = Me.MdiParent
+                frmChallan280.MdiParent = Me
                 frmChallan280.lblAssesseeNo.Text = lnAssesseeNo
                 frmChallan280.Show()
                 frmChallan280.BringToFront()
@@ -321,7 +321,7 @@ Partial Public Class MDIParent1
                 Return
 
             ElseIf strSecurityLevel = "Read Only" Then
-                frmChallan280.MdiParent = Me.MdiParent
+                frmChallan280.MdiParent = Me
                 frmChallan280.lblAssesseeNo.Text = lnAssesseeNo
                 frmChallan280.Show()
                 frmChallan280.BringToFront()
@@ -337,13 +337,13 @@ Partial Public Class MDIParent1
                 frmChallan280.btnPrintCheque.Enabled = False
                 frmChallan280.btnRefresh.Enabled = False
             Else
-                frmChallan280.MdiParent = Me.MdiParent
+                frmChallan280.MdiParent = Me
                 frmChallan280.lblAssesseeNo.Text = lnAssesseeNo
                 frmChallan280.Show()
                 frmChallan280.BringToFront()
             End If
         Else
-            frmChallan280.MdiParent = Me.MdiParent
+            frmChallan280.MdiParent = Me
             frmChallan280.lblAssesseeNo.Text = lnAssesseeNo
             frmChallan280.Show()
             frmChallan280.BringToFront()
@@ -361,7 +361,7 @@ Partial Public Class MDIParent1
             strSecurityLevel = GetModulePermission("Challan(s) / Challan Register")
 
             If strSecurityLevel = "Yes" Then
-                frmChallan281.MdiParent = Me.MdiParent
+                frmChallan281.MdiParent = Me
                 frmChallan281.lblAssesseeNo.Text = lnAssesseeNo
                 frmChallan281.Show()
                 frmChallan281.BringToFront()
@@ -371,7 +371,7 @@ Partial Public Class MDIParent1
                 Return
 
             ElseIf strSecurityLevel = "Read Only" Then
-                frmChallan281.MdiParent = Me.MdiParent
+                frmChallan281.MdiParent = Me
                 frmChallan281.lblAssesseeNo.Text = lnAssesseeNo
                 frmChallan281.Show()
                 frmChallan281.BringToFront()
@@ -384,13 +384,13 @@ Partial Public Class MDIParent1
                 frmChallan281.btnPrintCheque.Enabled = False
                 frmChallan281.btnRefresh.Enabled = False
             Else
-                frmChallan281.MdiParent = Me.MdiParent
+                frmChallan281.MdiParent = Me
                 frmChallan281.lblAssesseeNo.Text = lnAssesseeNo
                 frmChallan281.Show()
                 frmChallan281.BringToFront()
             End If
         Else
-            frmChallan281.MdiParent = Me.MdiParent
+            frmChallan281.MdiParent = Me
             frmChallan281.lblAssesseeNo.Text = lnAssesseeNo
             frmChallan281.Show()
             frmChallan281.BringToFront()

@@ -35,7 +35,7 @@ Partial Public Class MDIParent1
                 Select Case strUserPermission
                     Case "Yes"
                         Dim objFrm As New frmForm16TRACES
-                        objFrm.MdiParent = Me.MdiParent
+                        objFrm.MdiParent = Me
                         objFrm.lblAssesseeNo.Text = lnAssesseeNo
                         objFrm.Show()
                         objFrm.BringToFront()
@@ -43,7 +43,7 @@ Partial Public Class MDIParent1
                         MsgBox("You don't have permission for TDS/TCS Certificate. Contact your Admin User of e-TDS Software", MsgBoxStyle.Information)
                     Case "Read Only"
                         Dim objFrm As New frmForm16TRACES
-                        objFrm.MdiParent = Me.MdiParent
+                        objFrm.MdiParent = Me
                         objFrm.lblAssesseeNo.Text = lnAssesseeNo
                         objFrm.Show()
                         objFrm.BringToFront()
@@ -57,21 +57,21 @@ Partial Public Class MDIParent1
                         objFrm.btnSave.Enabled = False
                     Case Else
                         Dim objFrm As New frmForm16TRACES
-                        objFrm.MdiParent = Me.MdiParent
+                        objFrm.MdiParent = Me
                         objFrm.lblAssesseeNo.Text = lnAssesseeNo
                         objFrm.Show()
                         objFrm.BringToFront()
                 End Select 
             Else
                     Dim objFrm As New frmForm16TRACES
-                    objFrm.MdiParent = Me.MdiParent
+                    objFrm.MdiParent = Me
                     objFrm.lblAssesseeNo.Text = lnAssesseeNo
                     objFrm.Show()
                     objFrm.BringToFront()
                 End If
         Else
             Dim objFrm As New frmForm16TRACES
-            objFrm.MdiParent = Me.MdiParent
+            objFrm.MdiParent = Me
             objFrm.lblAssesseeNo.Text = lnAssesseeNo
             objFrm.Show()
             objFrm.BringToFront()
@@ -180,7 +180,7 @@ Partial Public Class MDIParent1
                 Select Case strUserPermission
                     Case "Yes"
                         Dim objFrm As New frmForm49B
-                        objFrm.MdiParent = Me.MdiParent
+                        objFrm.MdiParent = Me
                         objFrm.lblAssesseeNo.Text = lnAssesseeNo
                         objFrm.Show()
                         objFrm.BringToFront()
@@ -189,7 +189,7 @@ Partial Public Class MDIParent1
                         Exit Sub
                     Case "Read Only"
                         Dim objFrm As New frmForm49B
-                        objFrm.MdiParent = Me.MdiParent
+                        objFrm.MdiParent = Me
                         objFrm.lblAssesseeNo.Text = lnAssesseeNo
                         objFrm.Show()
                         objFrm.BringToFront()
@@ -201,21 +201,21 @@ Partial Public Class MDIParent1
                         objFrm.btnSave.Enabled = False
                     Case Else
                         Dim objFrm As New frmForm49B
-                        objFrm.MdiParent = Me.MdiParent
+                        objFrm.MdiParent = Me
                         objFrm.lblAssesseeNo.Text = lnAssesseeNo
                         objFrm.Show()
                         objFrm.BringToFront()
                 End Select
             Else
                 Dim objFrm As New frmForm49B
-                objFrm.MdiParent = Me.MdiParent
+                objFrm.MdiParent = Me
                 objFrm.lblAssesseeNo.Text = lnAssesseeNo
                 objFrm.Show()
                 objFrm.BringToFront()
             End If
         Else
             Dim objFrm As New frmForm49B
-            objFrm.MdiParent = Me.MdiParent
+            objFrm.MdiParent = Me
             objFrm.lblAssesseeNo.Text = lnAssesseeNo
             objFrm.Show()
             objFrm.BringToFront()
@@ -230,7 +230,7 @@ Partial Public Class MDIParent1
                 Select Case strUserPermission
                     Case "Yes"
                         Dim objFrm As New FrmForm15GOld
-                        objFrm.MdiParent = Me.MdiParent
+                        objFrm.MdiParent = Me
                         objFrm.lblAssesseeNo.Text = lnAssesseeNo
                         objFrm.Show()
                         objFrm.BringToFront()
@@ -239,7 +239,7 @@ Partial Public Class MDIParent1
                         Exit Sub
                     Case "Read Only"
                         Dim objFrm As New FrmForm15GOld
-                        objFrm.MdiParent = Me.MdiParent
+                        objFrm.MdiParent = Me
                         objFrm.lblAssesseeNo.Text = lnAssesseeNo
                         objFrm.Show()
                         objFrm.BringToFront()
@@ -261,21 +261,21 @@ Partial Public Class MDIParent1
                         objFrm.sprUnits.ContextMenu = Nothing
                     Case Else
                         Dim objFrm As New FrmForm15GOld
-                        objFrm.MdiParent = Me.MdiParent
+                        objFrm.MdiParent = Me
                         objFrm.lblAssesseeNo.Text = lnAssesseeNo
                         objFrm.Show()
                         objFrm.BringToFront()
                 End Select
             Else
                 Dim objFrm As New FrmForm15GOld
-                objFrm.MdiParent = Me.MdiParent
+                objFrm.MdiParent = Me
                 objFrm.lblAssesseeNo.Text = lnAssesseeNo
                 objFrm.Show()
                 objFrm.BringToFront()
             End If
         Else
             Dim objFrm As New FrmForm15GOld
-            objFrm.MdiParent = Me.MdiParent
+            objFrm.MdiParent = Me
             objFrm.lblAssesseeNo.Text = lnAssesseeNo
             objFrm.Show()
             objFrm.BringToFront()
@@ -327,7 +327,7 @@ Partial Public Class MDIParent1
                 Select Case strUserPermission
                     Case "Yes"
                         Dim objFrm As New frmForm15HOld
-                        objFrm.MdiParent = Me.MdiParent
+                        objFrm.MdiParent = Me
                         objFrm.lblAssesseeNo.Text = lnAssesseeNo
                         objFrm.Show()
                         objFrm.BringToFront()
@@ -336,7 +336,7 @@ Partial Public Class MDIParent1
                         Exit Sub
                     Case "Read Only"
                         Dim objFrm As New frmForm15HOld
-                        objFrm.MdiParent = Me.MdiParent
+                        objFrm.MdiParent = Me
                         objFrm.lblAssesseeNo.Text = lnAssesseeNo
                         objFrm.Show()
                         objFrm.BringToFront()
@@ -358,21 +358,21 @@ Partial Public Class MDIParent1
                         objFrm.spr15HUnits.ContextMenu = Nothing
                     Case Else
                         Dim objFrm As New frmForm15HOld
-                        objFrm.MdiParent = Me.MdiParent
+                        objFrm.MdiParent = Me
                         objFrm.lblAssesseeNo.Text = lnAssesseeNo
                         objFrm.Show()
                         objFrm.BringToFront()
                 End Select
             Else
                 Dim objFrm As New frmForm15HOld
-                objFrm.MdiParent = Me.MdiParent
+                objFrm.MdiParent = Me
                 objFrm.lblAssesseeNo.Text = lnAssesseeNo
                 objFrm.Show()
                 objFrm.BringToFront()
             End If
         Else
             Dim objFrm As New frmForm15HOld
-            objFrm.MdiParent = Me.MdiParent
+            objFrm.MdiParent = Me
             objFrm.lblAssesseeNo.Text = lnAssesseeNo
             objFrm.Show()
             objFrm.BringToFront()
@@ -388,7 +388,7 @@ Partial Public Class MDIParent1
                 Select Case strUserPermission
                     Case "Yes"
                         Dim objFrm As New frmForm61A
-                        objFrm.MdiParent = Me.MdiParent
+                        objFrm.MdiParent = Me
                         objFrm.lblAssesseeNo.Text = lnAssesseeNo
                         objFrm.lblOldAssesseeNo.Text = frmAssesseeIndex.lblOldAssesseeNo.Text
                         objFrm.Show()
@@ -398,7 +398,7 @@ Partial Public Class MDIParent1
                         Exit Sub
                     Case "Read Only"
                         Dim objFrm As New frmForm61A
-                        objFrm.MdiParent = Me.MdiParent
+                        objFrm.MdiParent = Me
                         objFrm.lblAssesseeNo.Text = lnAssesseeNo
                         objFrm.lblOldAssesseeNo.Text = frmAssesseeIndex.lblOldAssesseeNo.Text
                         objFrm.Show()
@@ -426,7 +426,7 @@ Partial Public Class MDIParent1
                         objFrm.sprTranDetail.ContextMenu = Nothing
                     Case Else
                         Dim objFrm As New frmForm61A
-                        objFrm.MdiParent = Me.MdiParent
+                        objFrm.MdiParent = Me
                         objFrm.lblAssesseeNo.Text = lnAssesseeNo
                         objFrm.lblOldAssesseeNo.Text = frmAssesseeIndex.lblOldAssesseeNo.Text
                         objFrm.Show()
@@ -434,7 +434,7 @@ Partial Public Class MDIParent1
                 End Select
             Else
                 Dim objFrm As New frmForm61A
-                objFrm.MdiParent = Me.MdiParent
+                objFrm.MdiParent = Me
                 objFrm.lblAssesseeNo.Text = lnAssesseeNo
                 objFrm.lblOldAssesseeNo.Text = frmAssesseeIndex.lblOldAssesseeNo.Text
                 objFrm.Show()
@@ -442,7 +442,7 @@ Partial Public Class MDIParent1
             End If
         Else
             Dim objFrm As New frmForm61A
-            objFrm.MdiParent = Me.MdiParent
+            objFrm.MdiParent = Me
             objFrm.lblAssesseeNo.Text = lnAssesseeNo
             objFrm.lblOldAssesseeNo.Text = frmAssesseeIndex.lblOldAssesseeNo.Text
             objFrm.Show()

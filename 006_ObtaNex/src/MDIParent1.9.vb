@@ -24,7 +24,7 @@ Partial Public Class MDIParent1
             Select Case AccessPermission
                 Case "Yes"
                     Dim f As New frmForm15H
-                    f.MdiParent = Me.MdiParent
+                    f.MdiParent = Me
                     f.lblAssesseeNo.Text = lnAssesseeNo
                     f.Show()
                     f.BringToFront()
@@ -37,7 +37,7 @@ Partial Public Class MDIParent1
                     ' Each click creates a new frmForm15H, so several copies of the form can be
                     ' open at once.
                     Dim f As New frmForm15H
-                    f.MdiParent = Me.MdiParent
+                    f.MdiParent = Me
                     f.lblAssesseeNo.Text = lnAssesseeNo
                     f.Show()
                     f.BringToFront()
@@ -57,14 +57,14 @@ Partial Public Class MDIParent1
                     f.sprIncome.ContextMenu = Nothing
                 Case Else
                     Dim f As New frmForm15H
-                    f.MdiParent = Me.MdiParent
+                    f.MdiParent = Me
                     f.lblAssesseeNo.Text = lnAssesseeNo
                     f.Show()
                     f.BringToFront()
             End Select
         Else
             Dim f As New frmForm15H
-            f.MdiParent = Me.MdiParent
+            f.MdiParent = Me
             f.lblAssesseeNo.Text = lnAssesseeNo
             f.Show()
             f.BringToFront()
@@ -81,7 +81,7 @@ Partial Public Class MDIParent1
             Select Case AccessPermission
                 Case "Yes"
                     Dim f As New frmUserManagement
-                    f.MdiParent = Me.MdiParent
+                    f.MdiParent = Me
                     f.lblAssesseeNo.Text = lnAssesseeNo
                     f.Show()
                     f.BringToFront()
@@ -92,14 +92,14 @@ Partial Public Class MDIParent1
                 ' Any unrecognised permission value opens User Management with full access.
                 Case Else
                     Dim f As New frmUserManagement
-                    f.MdiParent = Me.MdiParent
+                    f.MdiParent = Me
                     f.lblAssesseeNo.Text = lnAssesseeNo
                     f.Show()
                     f.BringToFront()
             End Select
         Else
             Dim f As New frmUserManagement
-            f.MdiParent = Me.MdiParent
+            f.MdiParent = Me
             f.lblAssesseeNo.Text = lnAssesseeNo
             f.Show()
             f.BringToFront()
