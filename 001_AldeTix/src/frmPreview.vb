@@ -5,6 +5,13 @@ Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.Shared
 
 Public Class frmPreview
+    ' Made a child of the main window as soon as it is made, before any caller shows it: Mono
+    ' hangs when a shown top-level form turns itself into an MDI child (the Load below).
+    Public Sub New()
+        InitializeComponent()
+        Me.MdiParent = MDIParent1
+    End Sub
+
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.MdiParent = MDIParent1
         Me.BackColor = frmAssesseeIndex.BackColor
