@@ -25,4 +25,36 @@ Partial Public Class MDIParent1
         frm27EQ.Show()
         frm27EQ.BringToFront()
     End Sub
+
+    ''' <summary>Forms menu: the PAN application (Form 49A), with the "PAN Form" permission as the older program checks it.</summary>
+    Private Sub PANApplicationToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PANApplicationToolStripMenuItem.Click
+        If blnEnablePasswordSecurity = True And strAccessLevel <> "Admin" Then
+            Dim strPermi As String = GetModulePermission("PAN Form")
+            If strPermi = "No" Or strPermi = "" Then
+                MsgBox("You don't have permission for PAN Form. Contact your Admin User of e-TDS Software", MsgBoxStyle.Information)
+                Exit Sub
+            End If
+        End If
+        Dim objFrm As New frmForm49A
+        objFrm.MdiParent = Me
+        objFrm.lblAssesseeNo.Text = lnAssesseeNo
+        objFrm.Show()
+        objFrm.BringToFront()
+    End Sub
+
+    ''' <summary>Forms menu: the TAN application (Form 49B), with the "TAN Form" permission.</summary>
+    Private Sub TANApplicationToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TANApplicationToolStripMenuItem.Click
+        If blnEnablePasswordSecurity = True And strAccessLevel <> "Admin" Then
+            Dim strPermi As String = GetModulePermission("TAN Form")
+            If strPermi = "No" Or strPermi = "" Then
+                MsgBox("You don't have permission for TAN Form. Contact your Admin User of e-TDS Software", MsgBoxStyle.Information)
+                Exit Sub
+            End If
+        End If
+        Dim objFrm As New frmForm49B
+        objFrm.MdiParent = Me
+        objFrm.lblAssesseeNo.Text = lnAssesseeNo
+        objFrm.Show()
+        objFrm.BringToFront()
+    End Sub
 End Class

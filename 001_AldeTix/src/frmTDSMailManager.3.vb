@@ -31,9 +31,9 @@ Partial Public Class frmTDSMailManager
         For iRow As Integer = 0 To sprMailRegister_Sheet1.NonEmptyRowCount - 1
             Dim lngID As Long = Val(sprMailRegister_Sheet1.Cells(iRow, 0).Value)
             Dim rowMailRegister As DataRow
-            ' When the filtered table has no rows, every grid row is treated as new and gets a
-            ' fresh DataRow instead of a lookup.
-            If tblMailRegister.Rows.Count = 0 Then
+            ' A grid row without an ID (typed in) is new and gets a fresh DataRow, as the add
+            ' below expects.
+            If lngID = 0 Then
                 rowMailRegister = tblMailRegister.NewRow
             Else
                 ' Finds the stored row by the ID in grid column 0. Only the first match is used.

@@ -24,7 +24,7 @@ Public Class DeducteeMasterTests
 
     <Fact>
     Public Sub TypedRowsAreSavedSearchedFilteredByPANStatusAndWrittenToTheVerificationFile()
-        Dim no = Deductor.SelectIt()
+        Dim no = Deductor.Selected()
         Sql("Delete From TDS_DeducteeDetails Where AssesseeNo=" & no)
         Dim f = Master()
         Ui.Messages.Clear()
@@ -63,12 +63,13 @@ Public Class DeducteeMasterTests
         Ui.Run(Sub() Ctl(Of Button)(f, "btnIGenerateCSV").PerformClick())
         Dim file = Path.Combine(Application.StartupPath, "PANVerification_24Q_" & no & ".csv")
         Assert.Equal({"ABCPS1234K", "ABCPR5678L"}, IO.File.ReadAllLines(file))
+        IO.File.Delete(file)
         Assert.DoesNotContain(Ui.Messages, Function(m) m.Contains("Error"))
     End Sub
 
     <Fact>
     Public Sub ClientsTickedInTheClientListAreCopiedAndSaved()
-        Dim no = Deductor.SelectIt()
+        Dim no = Deductor.Selected()
         Sql("Delete From TDS_DeducteeDetails Where AssesseeNo=" & no)
         Dim f = Master()
         Ui.Run(Sub()
@@ -80,13 +81,13 @@ Public Class DeducteeMasterTests
                    Ctl(Of Button)(f, "btnAddFromAssesseeIndex").PerformClick()
                    Ctl(Of Button)(f, "btnSave").PerformClick()
                End Sub)
-        Assert.Equal("REPORT TRADERS", CStr(Sql("Select DeducteeName From TDS_DeducteeDetails Where FormNo='24Q' And PAN='" & Deductor.Pan & "' And AssesseeNo=" & no)))
+        Assert.Equal("RETURNS TESTER", CStr(Sql("Select DeducteeName From TDS_DeducteeDetails Where FormNo='24Q' And PAN='" & Deductor.Pan & "' And AssesseeNo=" & no)))
         Assert.False(Ui.Run(Function() Ctl(Of GroupBox)(f, "grpAddDeducteeFromAssesseeIndex").Visible))
     End Sub
 
     <Fact>
     Public Sub DeleteDuplicatePANKeepsTheFirstNameOfEachPAN()
-        Dim no = Deductor.SelectIt()
+        Dim no = Deductor.Selected()
         Sql("Delete From TDS_DeducteeDetails Where AssesseeNo=" & no)
         For Each name In {"ZUBIN DAS", "ASHA DAS", "MOHAN LAL"}
             Sql("Insert Into TDS_DeducteeDetails (AssesseeNo, FormNo, DeducteeName, PAN) Values (" & no & ", '24Q', '" & name & "', '" & If(name.EndsWith("DAS"), "ABCPD1111D", "ABCPL2222L") & "')")

@@ -3,9 +3,9 @@
 Public Class OptionsTests
     <Fact>
     Public Sub RoundingOptionIsSavedAndTakenIntoTheProgram()
-        Deductor.SelectIt()
+        Deductor.Selected()
         Ui.Messages.Clear()
-        Deductor.Menu("DoNotUseFVUJarFileToolStripMenuItem")
+        Menu("DoNotUseFVUJarFileToolStripMenuItem")
         Dim f = OpenForm("frmTDSOptions")
         Dim was = Ui.Run(Function() Ctl(Of CheckBox)(f, "chkAlwaysRoundTDSinTDSComputation").Checked)
         Try
@@ -23,7 +23,7 @@ Public Class OptionsTests
                    End Sub)
         End Try
         ' Colour: the theme chooser on the client list.
-        Deductor.Menu("ColourToolStripMenuItem")
+        Menu("ColourToolStripMenuItem")
         Assert.True(Ui.Run(Function() Ctl(Of GroupBox)(DefaultForm("frmAssesseeIndex"), "grpThemes").Visible))
     End Sub
 End Class

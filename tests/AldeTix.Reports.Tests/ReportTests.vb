@@ -1,26 +1,119 @@
-' Reports from saved data, opened from their menu items.
+' Reports from saved data, opened from their menu items: the deductor selected in the client list,
+' its return as the return-file list saves it (TDS_ReturnDetails) and a Form 140 deductee row
+' tagged to its challan as the return form and challan screen save them.
 Imports FarPoint.Win.Spread
 
 Public Class ReportTests
+    Private Const FY As String = "2026-2027"
+
+    ''' <summary>The 26Q return for Q1 as the returns-filed list saves it (clsReturnFile).</summary>
+    Private Shared Sub SaveReturnRow(no As Long)
+        Sql("Delete From TDS_ReturnDetails Where AssesseeNo=" & no)
+        Sql("Insert Into TDS_ReturnDetails (AssesseeNo,FY,TDSForm,Quarter,ReceiptNo,ReturnStatus,ReturnDate,CorrectionType) Values (" & no & ",'" & FY & "','Form 26Q','Q1','012345678901234','Regular','31/07/2026','')")
+    End Sub
+
+    Private Shared Function Texts(sheet As SheetView, row As Integer) As List(Of String)
+        Return Enumerable.Range(0, sheet.ColumnCount).Select(Function(c) sheet.Cells(row, c).Text).ToList()
+    End Function
+
+    <Fact>
+    Public Sub TDSReportListsTheSavedReturnUnderItsDeductor()
+        Dim no = Deductor.Selected()
+        SaveReturnRow(no)
+        Ui.Messages.Clear()
+        Try
+            Menu("ReportsToolStripMenuItem")
+            Dim row = Ui.Run(Function()
+                                 Dim f = DefaultForm("frmETDSReport")
+                                 Ctl(Of RadioButton)(f, "radReturnFileReport").Checked = True
+                                 Dim sheet = Field(Of SheetView)(f, "sprReturn_Sheet1")
+                                 Dim r = Enumerable.Range(0, sheet.RowCount).First(Function(i) sheet.Cells(i, 1).Text = Deductor.Tan)
+                                 Return Texts(sheet, r)
+                             End Function)
+            Assert.Equal("RETURNS TESTER", row(0))
+            Assert.Equal({"Q1", "Regular", "31/07/2026"}, row.Skip(9).Take(3))
+            Assert.Empty(Ui.Messages)
+        Finally
+            Deductor.CloseChildren()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TDSReportFor3CDListsTheFurnishedReturnWithItsDueDate()
+        Dim no = Deductor.Selected()
+        SaveReturnRow(no)
+        Ui.Messages.Clear()
+        Try
+            Menu("TDSReportFor3CDToolStripMenuItem7")
+            Dim rows = Ui.Run(Function()
+                                  Dim f = DefaultForm("frmTDSReportFor3CDMySQL")
+                                  Ctl(Of ComboBox)(f, "cboReportType").SelectedIndex = 1
+                                  Ctl(Of Button)(f, "btnGenerateTDSSummaryReport").PerformClick()
+                                  Dim sheet = Field(Of SheetView)(f, "sprReturnFileReport_Sheet1")
+                                  Return Enumerable.Range(0, sheet.RowCount).Select(Function(r) Texts(sheet, r)).ToList()
+                              End Function)
+            Assert.True(1 = rows.Count, String.Join(" | ", Ui.Messages))
+            Assert.Equal(Deductor.Tan, rows(0)(0))
+            Assert.Equal("26Q", rows(0)(1))
+            Assert.Equal("31/07/2026", rows(0)(3))
+            Assert.Equal(1L, CLng(Sql("Select Count(*) From TDS_TDSReturnFileSummary_3CD Where AssesseeNo=" & no & " And FY='" & FY & "'")))
+        Finally
+            Deductor.CloseChildren()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CorporateReportSumsTheChallansTaggedInTheReturn()
+        Dim no = Deductor.Selected()
+        Dim table = "TDSForm140_NonSalaryTDSTransaction_2026_2027"
+        Sql("Delete From TDS_ComputationChallan Where AssesseeNo=" & no)
+        Sql("Delete From " & table & " Where AssesseeNo=" & no)
+        Dim challan = CLng(Sql("Insert Into TDS_ComputationChallan (AssesseeNo,FY,ReturnType,TDSSection,DateOfDeposit,ChallanNo,BSRCode,TDS,TotalTaxDeposited) Values (" & no & ",'" & FY & "','Original','94C','07/06/2026','00017','0510308','1500','1500'); Select Last_Insert_Id()"))
+        For Each amount In {"50000", "25000"}
+            Sql("Insert Into " & table & " (AssesseeNo,Quarter,ReturnType,DeducteeName,PAN,TDSSection,PaymentDate,AmountPaid,TDS,TotalTDS,TagedChallanID,ChallanStatus) Values (" & no & ",'Q1','Original','SUPPLIER ONE','AAAPS1234S','94C','15/05/2026','" & amount & "','" & CInt(amount) \ 50 & "','" & CInt(amount) \ 50 & "'," & challan & ",'PreparedOrPaid')")
+        Next
+        Ui.Messages.Clear()
+        Try
+            Menu("CorporateReportToolStripMenuItem7")
+            Dim rows = Ui.Run(Function()
+                                  Dim f = DefaultForm("frmETDCorporateReport")
+                                  Ctl(Of ComboBox)(f, "cboQuarter").SelectedIndex = 0
+                                  Ctl(Of ComboBox)(f, "cboReportOption").SelectedIndex = 1
+                                  Ctl(Of ComboBox)(f, "cboReportType").SelectedIndex = 0
+                                  Dim sheet = Field(Of SheetView)(f, "sprReport_Sheet1")
+                                  Return {Texts(sheet, 0), Texts(sheet, 1)}
+                              End Function)
+            Assert.True("94C" = rows(0)(0), String.Join(" | ", Ui.Messages))
+            Assert.Equal({"07/06/2026", "00017", "", "0510308"}, rows(0).Skip(1).Take(4))
+            Assert.Equal("Total", rows(1)(0))
+            Assert.Equal(1500.0, CDbl(rows(1)(11)))
+        Finally
+            Deductor.CloseChildren()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ShortDeductionRegisterRowIsSavedForTheDeductorYearAndForm()
-        Dim no = Deductor.SelectIt()
+        Dim no = Deductor.Selected()
         Sql("Delete From TDS_ShortDeductionRegister Where AssesseeNo=" & no)
         Ui.Messages.Clear()
-        Deductor.Menu("ShortDeductionRegisterToolStripMenuItem")
-        Dim f = OpenForm("frmShortDeductionRegister")
-        Dim formType = Ui.Run(Function()
-                                  Dim sheet = Field(Of SheetView)(f, "sprRegister_Sheet1")
-                                  sheet.Cells(0, 6).Text = "ANIL SHARMA"
-                                  sheet.Cells(0, 7).Text = "ABCPS1234K"
-                                  sheet.Cells(0, 9).Value = 250000
-                                  sheet.Cells(0, 10).Value = 2
-                                  Ctl(Of Button)(f, "btnSave").PerformClick()
-                                  Return Ctl(Of ComboBox)(f, "cboFormType").Text
-                              End Function)
-        Assert.True(1L = CLng(Sql("Select Count(*) From TDS_ShortDeductionRegister Where AssesseeNo=" & no)), String.Join(" | ", Ui.Messages))
-        Assert.Equal(250000.0, CDbl(Sql("Select ForAmount From TDS_ShortDeductionRegister Where PAN='ABCPS1234K' And AssesseeNo=" & no)))
-        Assert.Equal(formType, CStr(Sql("Select FormType From TDS_ShortDeductionRegister Where AssesseeNo=" & no)))
-
+        Try
+            Menu("ShortDeductionRegisterToolStripMenuItem")
+            Dim f = OpenForm("frmShortDeductionRegister")
+            Dim formType = Ui.Run(Function()
+                                      Dim sheet = Field(Of SheetView)(f, "sprRegister_Sheet1")
+                                      sheet.Cells(0, 6).Text = "ANIL SHARMA"
+                                      sheet.Cells(0, 7).Text = "ABCPS1234K"
+                                      sheet.Cells(0, 9).Value = 250000
+                                      sheet.Cells(0, 10).Value = 2
+                                      Ctl(Of Button)(f, "btnSave").PerformClick()
+                                      Return Ctl(Of ComboBox)(f, "cboFormType").Text
+                                  End Function)
+            Assert.True(1L = CLng(Sql("Select Count(*) From TDS_ShortDeductionRegister Where AssesseeNo=" & no)), String.Join(" | ", Ui.Messages))
+            Assert.Equal(250000.0, CDbl(Sql("Select ForAmount From TDS_ShortDeductionRegister Where PAN='ABCPS1234K' And AssesseeNo=" & no)))
+            Assert.Equal(formType, CStr(Sql("Select FormType From TDS_ShortDeductionRegister Where AssesseeNo=" & no)))
+        Finally
+            Deductor.CloseChildren()
+        End Try
     End Sub
 End Class
