@@ -118,6 +118,7 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub ChallanRegisterToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ChallanRegisterToolStripMenuItem.Click
+        frmChallan.MdiParent = Me
         frmChallan.lblAssesseeNo.Text = lnAssesseeNo
         frmChallan.Show()
         frmChallan.BringToFront()
