@@ -19,6 +19,6 @@ Public Class OpenReturnTests
                    Assert.True(f.Visible)
                End Sub)
         Assert.Empty(Ui.Messages)
-        CloseForm(form)
+        'CloseForm(form)
     End Sub
 End Class

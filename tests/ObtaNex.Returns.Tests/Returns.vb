@@ -11,12 +11,17 @@ Public Module Returns
 
     ''' <summary>An assessee (set up in the database), found and selected in the client list; returns its number.</summary>
     Public Function NewAssessee() As String
+        ' The program reads dates day first, as on the Indian machines it is made for.
+        Globalization.CultureInfo.DefaultThreadCurrentCulture = New Globalization.CultureInfo("en-IN")
         Program.Start()
         Dim n = (DateTime.Now.Ticks \ 10000 Mod 100000).ToString("00000")
         Dim pan = "ZQXPR" & n.Substring(1) & "K"
         Sql("Insert into TDS_AssesseeInfo (PAN, TAN, Assessee_Name, City) values ('" & pan & "', 'PNEZ" & n & "Q', 'Return Deductor', 'Pune')")
         Dim no = CStr(Sql("Select AssesseeNo from TDS_AssesseeInfo where PAN='" & pan & "'"))
         Ui.Run(Sub()
+                   ' The list's scrolling text moves every 10 ms: under Mono, DoEvents (which the list calls
+                   ' when an assessee is selected) never returns while such a timer is due, so it is stopped.
+                   Field(Of Timer)(List(), "Timerscroll").Stop()
                    Field(Of Control)(List(), "txtSearch").Text = pan
                    Click(List(), "PANToolStripMenuItem_Click")
                    Dim lst = Field(Of ListView)(List(), "lstList")

@@ -1,0 +1,49 @@
+' 26Q non-salary TDS computation (frmNonSalaryTDS, opened from the client list): a challan and a
+' deductee row typed into the form are saved, come back when the quarter is reloaded, and the
+' return file is held back in the unlicensed demo with the form's message.
+Public Class NonSalaryTests
+    <Fact>
+    Public Sub Form26Q_ChallanAndDeducteeSavedReloadedReturnHeldBack()
+        Dim no = NewAssessee()
+        Ui.Messages.Clear()
+        Ui.Run(Sub() Click(List(), "lbl26Q1_Click"))
+        Dim f = OpenForm("frmNonSalaryTDS")
+        Dim fy = Ui.Run(Function() Field(Of Control)(f, "lblFY").Text)
+        Dim day = "15/05/" & fy.Substring(0, 4)
+        Ui.Run(Sub()
+                   Dim ch = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprChallan_Sheet1")
+                   ch.Cells(0, 3).Value = "194C"
+                   ch.Cells(0, 4).Value = 1000
+                   ch.Cells(0, 10).Value = 1000
+                   ch.Cells(0, 12).Value = "0510001"
+                   ch.Cells(0, 13).Value = "00017"
+                   ch.Cells(0, 14).Value = "07/06/" & fy.Substring(0, 4)
+                   ch.Cells(0, 15).Value = "200"
+                   Click(f, "btnF4_Click")
+                   Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprEntry_Sheet1")
+                   sheet.Cells(2, 1).Value = "SUPPLIER ONE"
+                   sheet.Cells(4, 5).Value = "AAAPS1234S"
+                   sheet.Cells(0, 1).Value = day
+                   sheet.Cells(1, 1).Value = day
+                   sheet.Cells(3, 1).Value = "Payment of contractors and sub contractors u/s -194C"
+                   sheet.Cells(4, 1).Value = 50000
+                   sheet.Cells(3, 3).Value = 1000
+                   Click(f, "btnF5_Click")
+               End Sub)
+        Assert.Equal("1000", CStr(Sql("Select TotalTaxDeposited From TDS_ComputationChallan Where FormType='26Q' And AssesseeNo=" & no)))
+        Assert.Equal("50000", CStr(Sql("Select AmountPaid From `TDS_NonSalaryTDSTransaction_" & fy & "` Where AssesseeNo=" & no & " And DeducteeName='SUPPLIER ONE'")))
+        ' Reloaded: the quarter's transactions and challans come back into the form's lists.
+        Dim listed = Ui.Run(Function()
+                                Click(f, "btnF6_Click")
+                                Dim list = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprTransDetails_Sheet1")
+                                Dim ch = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprChallan_Sheet1")
+                                Return {Enumerable.Range(0, list.RowCount).Any(Function(r) Enumerable.Range(0, list.ColumnCount).Any(Function(c) list.Cells(r, c).Text = "SUPPLIER ONE")),
+                                        ch.Cells(0, 13).Text = "00017"}
+                            End Function)
+        Assert.Equal({True, True}, listed)
+        Assert.Empty(Ui.Messages)
+        ' The return file (F9) is held back in the unlicensed demo, with the form's message.
+        Ui.Run(Sub() Click(f, "btnF9_Click"))
+        Assert.Equal({"Your License Version Expired. Contact Bluefield Tax Software Co."}, Ui.Messages)
+    End Sub
+End Class

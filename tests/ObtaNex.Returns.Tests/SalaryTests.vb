@@ -1,0 +1,48 @@
+' 24Q salary TDS (frmSalaryTDSComputation, from the client list's Q4 label): an employee's salary
+' row is saved to the year's table and listed again on reload; its annual salary computation (F12)
+' carries a salary through the standard deduction to the taxable income and the tax.
+Public Class SalaryTests
+    <Fact>
+    Public Sub Form24Q_SalaryRowSavedAndAnnualComputationWorkedOut()
+        Dim no = NewAssessee()
+        Ui.Messages.Clear()
+        Ui.Run(Sub() Click(List(), "lbl24Q4_Click"))
+        Dim q4 = OpenForm("frmSalaryTDSComputation")
+        Dim fy = Ui.Run(Function() Field(Of Control)(q4, "lblFY").Text)
+        Dim day = "15/01/" & fy.Substring(5, 4)
+        Dim listed = Ui.Run(Function()
+                                Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(q4, "sprEntry_Sheet1")
+                                sheet.Cells(2, 1).Value = "EMPLOYEE ONE"
+                                sheet.Cells(2, 5).Value = "AAAPE1234E"
+                                sheet.Cells(0, 1).Value = day
+                                sheet.Cells(1, 1).Value = day
+                                sheet.Cells(4, 1).Value = "192A"
+                                sheet.Cells(5, 1).Value = 50000
+                                sheet.Cells(2, 3).Value = 2500
+                                Click(q4, "btnF5_Click")
+                                Click(q4, "btnF6_Click")
+                                Dim list = Field(Of FarPoint.Win.Spread.SheetView)(q4, "sprTransDetails_Sheet1")
+                                Return Enumerable.Range(0, list.RowCount).Any(Function(r) Enumerable.Range(0, list.ColumnCount).Any(Function(c) list.Cells(r, c).Text = "EMPLOYEE ONE"))
+                            End Function)
+        Assert.Equal("50000", CStr(Sql("Select AmountPaid From `TDS_SalaryTDSTransaction_" & fy & "` Where AssesseeNo=" & no & " And Quarter='Q4'")))
+        Assert.True(listed, String.Join(" | ", Ui.Messages))
+        Assert.Empty(Ui.Messages)
+
+        Ui.Run(Sub() Click(q4, "btnF12_Click"))
+        Dim f = OpenForm("frmAnnualSalaryComputationFY1819")
+        ' The annual computation's own tables are written in SQL Server's dialect only (brackets,
+        ' ISNULL, unquoted year tables): on this machine's MySQL its loads and saves end with the
+        ' Connect message, so only its working out is followed here.
+        Dim grid = Ui.Run(Function()
+                              Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprEntry_Sheet1")
+                              sheet.Cells(0, 1).Value = "EMPLOYEE ONE"
+                              sheet.Cells(1, 1).Value = "Others"
+                              sheet.Cells(2, 1).Value = "AAAPE1234E"
+                              sheet.Cells(6, 1).Value = 600000
+                              Return {CStr(sheet.Cells(10, 1).Value), CStr(sheet.Cells(1, 3).Value), CStr(sheet.Cells(8, 3).Value), CStr(sheet.Cells(9, 3).Value)}
+                          End Function)
+        ' The standard deduction is capped at 50000 from 2019-2020 on.
+        Assert.Equal({"600000", "50000", "550000"}, grid.Take(3))
+        Assert.True(Val(grid(3)) > 0, "no tax worked out")
+    End Sub
+End Class
