@@ -1,5 +1,6 @@
 ' The client list's quarter labels open the returns (their older names frmForm24Q/26Q/27Q/27EQ are
-' the computation forms) for the selected assessee, Q1 original, loaded.
+' the computation forms) for the selected assessee, Q1 original, loaded. The forms stay open: under
+' Mono, closing an MDI child makes the next DoEvents of the client list loop on relayout messages.
 Public Class OpenReturnTests
     <Theory>
     <InlineData("lbl26Q1_Click", "frmNonSalaryTDS")>
@@ -19,6 +20,5 @@ Public Class OpenReturnTests
                    Assert.True(f.Visible)
                End Sub)
         Assert.Empty(Ui.Messages)
-        'CloseForm(form)
     End Sub
 End Class

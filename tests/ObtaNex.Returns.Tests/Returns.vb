@@ -38,12 +38,4 @@ Public Module Returns
     Public Function OpenForm(typeName As String) As Form
         Return Ui.Run(Function() Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.GetType().Name = typeName))
     End Function
-
-    Public Sub CloseForm(typeName As String)
-        Ui.Run(Sub()
-                   For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.GetType().Name = typeName).ToList()
-                       f.Close()
-                   Next
-               End Sub)
-    End Sub
 End Module
