@@ -22,12 +22,12 @@ Partial Public Class frmForm27D
         If blnIsMySql = False Then
             TCS_NonSalaryTCSTransaction = "TDS_NonSalaryTCSTransaction_" & frmAssesseeIndex.cboFY.Text
         Else
-            TCS_NonSalaryTCSTransaction = "TDS_NonSalaryTCSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
+            TCS_NonSalaryTCSTransaction = "`TDS_NonSalaryTCSTransaction_" & frmAssesseeIndex.cboFY.Text & "`"
         End If
 
         Dim TDSComputationChallan As String = "TDS_ComputationChallan"
 
-        If CheckTableExist(TCS_NonSalaryTCSTransaction) = False Then
+        If CheckTableExist(TCS_NonSalaryTCSTransaction.Trim("`"c)) = False Then
             MsgBox("TCS Data Not Present for the Selected Quarter of the AY", MsgBoxStyle.Information)
             Exit Sub
         End If

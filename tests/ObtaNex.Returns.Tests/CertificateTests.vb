@@ -1,0 +1,41 @@
+' Certificates from the software's data: Form 27D (TCS) generated from a 27EQ collection saved in the
+' TCS computation (its F11), previewed through the report stand-in; the bulk PDF export is held back
+' in the unlicensed demo with the form's message.
+Public Class CertificateTests
+    <Fact>
+    Public Sub Form27D_GeneratedFromTheTcsComputationAndPreviewed()
+        Dim no = NewAssessee()
+        Ui.Messages.Clear()
+        Ui.Run(Sub() Click(List(), "lbl27EQ1_Click"))
+        Dim tcs = OpenForm("frmNonSalaryTCS")
+        Dim fy = Ui.Run(Function() Field(Of Control)(tcs, "lblFY").Text)
+        Ui.Run(Sub()
+                   Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(tcs, "sprEntry_Sheet1")
+                   sheet.Cells(2, 1).Value = "SCRAP BUYER"
+                   sheet.Cells(0, 1).Value = "20/06/" & fy.Substring(0, 4)
+                   sheet.Cells(1, 1).Value = "20/06/" & fy.Substring(0, 4)
+                   sheet.Cells(3, 1).Value = "Scrap"
+                   sheet.Cells(4, 5).Value = "AAACS4321S"
+                   sheet.Cells(4, 1).Value = 120000
+                   sheet.Cells(5, 1).Value = 100000
+                   sheet.Cells(3, 3).Value = 1000
+                   Click(tcs, "btnF5_Click")
+                   Click(tcs, "btnF11_Click")
+               End Sub)
+        Dim f = OpenForm("frmForm27D")
+        Ui.Run(Sub()
+                   Field(Of Control)(f, "txtReceiptNumber").Text = "123456789012345"
+                   Click(f, "btnGenerateCertificate_Click")
+               End Sub)
+        Assert.Equal("SCRAP BUYER", CStr(Sql("Select DeducteeName From TDS_Form27D Where AssesseeNo=" & no & " And CertificateGeneratedFrom='TCSComputation'")))
+        Dim shown = Ui.Run(Function()
+                               Click(f, "btnPreview_Click")
+                               Dim viewer = Field(Of Object)(DefaultForm("frmPreview"), "CrystalReportViewer1")
+                               Return viewer.ReportSource IsNot Nothing AndAlso DefaultForm("frmPreview").Visible
+                           End Function)
+        Assert.True(shown, String.Join(" | ", Ui.Messages))
+        Ui.Messages.Clear()
+        Ui.Run(Sub() Click(f, "btnBulkExport_Click"))
+        Assert.Equal({"Bulk Export Facility available with licenced version of e-TDS Professional and e-TDS Corporate only"}, Ui.Messages)
+    End Sub
+End Class
