@@ -18,7 +18,7 @@ Partial Public Class MDIParent1
                     ' frmChallan285 is the default form instance, so repeated clicks reuse one
                     ' window instead of opening another. The assessee number is written before
                     ' Show, so it is already in place when the form appears.
-                    frmChallan285.MdiParent = MdiParent
+                    frmChallan285.MdiParent = Me
                     frmChallan285.lblAssesseeNo.Text = lnAssesseeNo
                     frmChallan285.Show()
                     frmChallan285.BringToFront()
@@ -29,7 +29,7 @@ Partial Public Class MDIParent1
                     ' In read-only mode the form is shown first and the action buttons are
                     ' disabled afterwards. The user can still view records but cannot create,
                     ' delete, pay, print or refresh.
-                    frmChallan285.MdiParent = MdiParent
+                    frmChallan285.MdiParent = Me
                     frmChallan285.lblAssesseeNo.Text = lnAssesseeNo
                     frmChallan285.Show()
                     frmChallan285.BringToFront()
@@ -46,19 +46,19 @@ Partial Public Class MDIParent1
                 Else
                     ' Any value other than "Yes", "No", "" or "Read Only" ends up here and gets
                     ' full access, the same as "Yes".
-                    frmChallan285.MdiParent = MdiParent
+                    frmChallan285.MdiParent = Me
                     frmChallan285.lblAssesseeNo.Text = lnAssesseeNo
                     frmChallan285.Show()
                     frmChallan285.BringToFront()
                 End If
             Else
-                frmChallan285.MdiParent = MdiParent
+                frmChallan285.MdiParent = Me
                 frmChallan285.lblAssesseeNo.Text = lnAssesseeNo
                 frmChallan285.Show()
                 frmChallan285.BringToFront()
             End If
         Else
-            frmChallan285.MdiParent = MdiParent
+            frmChallan285.MdiParent = Me
             frmChallan285.lblAssesseeNo.Text = lnAssesseeNo
             frmChallan285.Show()
             frmChallan285.BringToFront()
@@ -72,7 +72,7 @@ Partial Public Class MDIParent1
                 Dim strAccess As String = ""
                 strAccess = GetModulePermission("Challan(s) / Challan Register")
                 If strAccess = "Yes" Then
-                    frmChallan286.MdiParent = MdiParent
+                    frmChallan286.MdiParent = Me
                     frmChallan286.lblAssesseeNo.Text = lnAssesseeNo
                     frmChallan286.Show()
                     frmChallan286.BringToFront()
@@ -80,7 +80,7 @@ Partial Public Class MDIParent1
                     MsgBox("You don't have permission for Challan(s) / Challan Register. Contact your Admin User of e-TDS Software", MsgBoxStyle.Information)
                     Exit Sub
                 ElseIf strAccess = "Read Only" Then
-                    frmChallan286.MdiParent = MdiParent
+                    frmChallan286.MdiParent = Me
                     frmChallan286.lblAssesseeNo.Text = lnAssesseeNo
                     frmChallan286.Show()
                     frmChallan286.BringToFront()
@@ -93,19 +93,19 @@ Partial Public Class MDIParent1
                     frmChallan286.btnPrint.Enabled = False
                     frmChallan286.btnRefresh.Enabled = False
                 Else
-                    frmChallan286.MdiParent = MdiParent
+                    frmChallan286.MdiParent = Me
                     frmChallan286.lblAssesseeNo.Text = lnAssesseeNo
                     frmChallan286.Show()
                     frmChallan286.BringToFront()
                 End If
             Else
-                frmChallan286.MdiParent = MdiParent
+                frmChallan286.MdiParent = Me
                 frmChallan286.lblAssesseeNo.Text = lnAssesseeNo
                 frmChallan286.Show()
                 frmChallan286.BringToFront()
             End If
         Else
-            frmChallan286.MdiParent = MdiParent
+            frmChallan286.MdiParent = Me
             frmChallan286.lblAssesseeNo.Text = lnAssesseeNo
             frmChallan286.Show()
             frmChallan286.BringToFront()
@@ -120,7 +120,7 @@ Partial Public Class MDIParent1
                 Dim strAccess As String = ""
                 strAccess = GetModulePermission("Challan(s) / Challan Register")
                 If strAccess = "Yes" Then
-                    frmChallan287.MdiParent = MdiParent
+                    frmChallan287.MdiParent = Me
                     frmChallan287.lblAssesseeNo.Text = lnAssesseeNo
                     frmChallan287.Show()
                     frmChallan287.BringToFront()
@@ -128,7 +128,7 @@ Partial Public Class MDIParent1
                     MsgBox("You don't have permission for Challan(s) / Challan Register. Contact your Admin User of e-TDS Software", MsgBoxStyle.Information)
                     Exit Sub
                 ElseIf strAccess = "Read Only" Then
-                    frmChallan287.MdiParent = MdiParent
+                    frmChallan287.MdiParent = Me
                     frmChallan287.lblAssesseeNo.Text = lnAssesseeNo
                     frmChallan287.Show()
                     frmChallan287.BringToFront()
@@ -141,19 +141,19 @@ Partial Public Class MDIParent1
                     frmChallan287.btnPrint.Enabled = False
                     frmChallan287.btnRefresh.Enabled = False
                 Else
-                    frmChallan287.MdiParent = MdiParent
+                    frmChallan287.MdiParent = Me
                     frmChallan287.lblAssesseeNo.Text = lnAssesseeNo
                     frmChallan287.Show()
                     frmChallan287.BringToFront()
                 End If
             Else
-                frmChallan287.MdiParent = MdiParent
+                frmChallan287.MdiParent = Me
                 frmChallan287.lblAssesseeNo.Text = lnAssesseeNo
                 frmChallan287.Show()
                 frmChallan287.BringToFront()
             End If
         Else
-            frmChallan287.MdiParent = MdiParent
+            frmChallan287.MdiParent = Me
             frmChallan287.lblAssesseeNo.Text = lnAssesseeNo
             frmChallan287.Show()
             frmChallan287.BringToFront()
@@ -177,7 +177,7 @@ Partial Public Class MDIParent1
                     ' open at once. Read-only disabling applies only to the instance created in
                     ' this branch.
                     Dim frmForm26QC As New frmForm26QC
-                    frmForm26QC.MdiParent = MdiParent
+                    frmForm26QC.MdiParent = Me
                     frmForm26QC.Show()
                     frmForm26QC.BringToFront()
                 ElseIf strAccess = "No" Or strAccess = "" Then
@@ -185,7 +185,7 @@ Partial Public Class MDIParent1
                     Exit Sub
                 ElseIf strAccess = "Read Only" Then
                     Dim frmForm26QC As New frmForm26QC
-                    frmForm26QC.MdiParent = MdiParent
+                    frmForm26QC.MdiParent = Me
                     frmForm26QC.Show()
                     frmForm26QC.BringToFront()
                     ' In read-only mode the save, payment, preview and print buttons are disabled,
@@ -199,19 +199,19 @@ Partial Public Class MDIParent1
                     frmForm26QC.btnSave.Enabled = False
                 Else
                     Dim frmForm26QC As New frmForm26QC
-                    frmForm26QC.MdiParent = MdiParent
+                    frmForm26QC.MdiParent = Me
                     frmForm26QC.Show()
                     frmForm26QC.BringToFront()
                 End If
             Else
                 Dim frmForm26QC As New frmForm26QC
-                frmForm26QC.MdiParent = MdiParent
+                frmForm26QC.MdiParent = Me
                 frmForm26QC.Show()
                 frmForm26QC.BringToFront()
             End If
         Else
             Dim frmForm26QC As New frmForm26QC
-            frmForm26QC.MdiParent = MdiParent
+            frmForm26QC.MdiParent = Me
             frmForm26QC.Show()
             frmForm26QC.BringToFront()
         End If

@@ -25,7 +25,7 @@ Partial Public Class MDIParent1
                 If blnForm24QSalAddColumnNotApplicable = True Then
                     ' These are default form instances. While the window stays open, another click
                     ' shows the same window again instead of opening a second one.
-                    frmForm24QNew.MdiParent = MdiParent
+                    frmForm24QNew.MdiParent = Me
                     frmForm24QNew.lblAssesseeNo.Text = lnAssesseeNo
                     frmForm24QNew.lblOldAssesseeNo.Text = frmAssesseeIndex.lblOldAssesseeNo.Text
                     ' Setting SelectedIndex to 0 throws if cboPANList has no items, so the list
@@ -35,7 +35,7 @@ Partial Public Class MDIParent1
                     frmForm24QNew.Show()
                     frmForm24QNew.BringToFront()
                 Else
-                    frmForm24Q.MdiParent = MdiParent
+                    frmForm24Q.MdiParent = Me
                     frmForm24Q.lblAssesseeNo.Text = lnAssesseeNo
                     frmForm24Q.lblOldAssesseeNo.Text = frmAssesseeIndex.lblOldAssesseeNo.Text
                     frmForm24Q.cboPANList.SelectedIndex = 0
@@ -48,7 +48,7 @@ Partial Public Class MDIParent1
                 Exit Sub
             ElseIf strModulePermission = "Read Only" Then
                 If blnForm24QSalAddColumnNotApplicable = True Then
-                    frmForm24QNew.MdiParent = MdiParent
+                    frmForm24QNew.MdiParent = Me
                     frmForm24QNew.lblAssesseeNo.Text = lnAssesseeNo
                     frmForm24QNew.lblOldAssesseeNo.Text = frmAssesseeIndex.lblOldAssesseeNo.Text
                     frmForm24QNew.cboPANList.SelectedIndex = 0
@@ -105,7 +105,7 @@ Partial Public Class MDIParent1
 
 
                 Else
-                    frmForm24Q.MdiParent = MdiParent
+                    frmForm24Q.MdiParent = Me
                     frmForm24Q.lblAssesseeNo.Text = lnAssesseeNo
                     frmForm24Q.lblOldAssesseeNo.Text = frmAssesseeIndex.lblOldAssesseeNo.Text
                     frmForm24Q.cboPANList.SelectedIndex = 0
@@ -162,14 +162,14 @@ Partial Public Class MDIParent1
                 ' Any permission value other than the three above lands here and opens the form
                 ' with every control enabled.
                 If blnForm24QSalAddColumnNotApplicable = True Then
-                    frmForm24QNew.MdiParent = MdiParent
+                    frmForm24QNew.MdiParent = Me
                     frmForm24QNew.lblAssesseeNo.Text = lnAssesseeNo
                     frmForm24QNew.lblOldAssesseeNo.Text = frmAssesseeIndex.lblOldAssesseeNo.Text
                     frmForm24QNew.cboPANList.SelectedIndex = 0
                     frmForm24QNew.Show()
                     frmForm24QNew.BringToFront()
                 Else
-                    frmForm24Q.MdiParent = MdiParent
+                    frmForm24Q.MdiParent = Me
                     frmForm24Q.lblAssesseeNo.Text = lnAssesseeNo
                     frmForm24Q.lblOldAssesseeNo.Text = frmAssesseeIndex.lblOldAssesseeNo.Text
                     frmForm24Q.cboPANList.SelectedIndex = 0
@@ -182,14 +182,14 @@ Partial Public Class MDIParent1
             ' Security is off or the user is Admin, so there is no lookup and the form has full
             ' access.
             If blnForm24QSalAddColumnNotApplicable = True Then
-                frmForm24QNew.MdiParent = MdiParent
+                frmForm24QNew.MdiParent = Me
                 frmForm24QNew.lblAssesseeNo.Text = lnAssesseeNo
                 frmForm24QNew.lblOldAssesseeNo.Text = frmAssesseeIndex.lblOldAssesseeNo.Text
                 frmForm24QNew.cboPANList.SelectedIndex = 0
                 frmForm24QNew.Show()
                 frmForm24QNew.BringToFront()
             Else
-                frmForm24Q.MdiParent = MdiParent
+                frmForm24Q.MdiParent = Me
                 frmForm24Q.lblAssesseeNo.Text = lnAssesseeNo
                 frmForm24Q.lblOldAssesseeNo.Text = frmAssesseeIndex.lblOldAssesseeNo.Text
                 frmForm24Q.cboPANList.SelectedIndex = 0

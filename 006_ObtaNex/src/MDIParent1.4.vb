@@ -380,7 +380,7 @@ Partial Public Class MDIParent1
     End Sub
 
  
-    Private Sub AIRReturnToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AIRReturnToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles mnuSFTAIRReturnToolStripMenuItem.Click
         If blnEnablePasswordSecurity = True Then
             If strAccessLevel <> "Admin" Then
                 Dim strUserPermission As String = ""

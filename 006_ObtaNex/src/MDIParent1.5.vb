@@ -132,7 +132,7 @@ Partial Public Class MDIParent1
                     ' Each click creates a new 15CA window, so several can be open at once. The
                     ' other menu items reuse the form's default instance.
                     Dim f As New frmForm15CA
-                    f.MdiParent = MdiParent
+                    f.MdiParent = Me
                     f.lblAssesseeNo.Text = lnAssesseeNo
                     f.Show()
                     f.BringToFront()
@@ -144,13 +144,13 @@ Partial Public Class MDIParent1
                     f.btnSave.Enabled = False
                 Case "Yes"
                     Dim f As New frmForm15CA
-                    f.MdiParent = MdiParent
+                    f.MdiParent = Me
                     f.lblAssesseeNo.Text = lnAssesseeNo
                     f.Show()
                     f.BringToFront()
                 Case Else
                     Dim f As New frmForm15CA
-                    f.MdiParent = MdiParent
+                    f.MdiParent = Me
                     f.lblAssesseeNo.Text = lnAssesseeNo
                     f.Show()
                     f.BringToFront()
@@ -158,7 +158,7 @@ Partial Public Class MDIParent1
             End Select
         Else
             Dim f As New frmForm15CA
-            f.MdiParent = MdiParent
+            f.MdiParent = Me
             f.lblAssesseeNo.Text = lnAssesseeNo
             f.Show()
             f.BringToFront()

@@ -107,7 +107,7 @@ Partial Public Class MDIParent1
                 strPermission = GetModulePermission("Other TDS Form")
                 If strPermission = "Yes" Then
                     Dim frm As New frmForm27C
-                    frm.MdiParent = MdiParent
+                    frm.MdiParent = Me
                     ' The assessee number travels in the label and is set before Show, so it is
                     ' present when the form first loads.
                     frm.lblAssesseeNo.Text = lnAssesseeNo
@@ -118,7 +118,7 @@ Partial Public Class MDIParent1
                     Exit Sub
                 ElseIf strPermission = "Read Only" Then
                     Dim frm As New frmForm27C
-                    frm.MdiParent = MdiParent
+                    frm.MdiParent = Me
                     frm.lblAssesseeNo.Text = lnAssesseeNo
                     frm.Show()
                     frm.BringToFront()
@@ -130,21 +130,21 @@ Partial Public Class MDIParent1
                     frm.btnSave.Enabled = False
                 Else
                     Dim frm As New frmForm27C
-                    frm.MdiParent = MdiParent
+                    frm.MdiParent = Me
                     frm.lblAssesseeNo.Text = lnAssesseeNo
                     frm.Show()
                     frm.BringToFront()
                 End If
             Else
                 Dim frm As New frmForm27C
-                frm.MdiParent = MdiParent
+                frm.MdiParent = Me
                 frm.lblAssesseeNo.Text = lnAssesseeNo
                 frm.Show()
                 frm.BringToFront()
             End If
         Else
             Dim frm As New frmForm27C
-            frm.MdiParent = MdiParent
+            frm.MdiParent = Me
             frm.lblAssesseeNo.Text = lnAssesseeNo
             frm.Show()
             frm.BringToFront()
@@ -373,7 +373,7 @@ Partial Public Class MDIParent1
                 ' Challan 284 uses the shared "Challan(s) / Challan Register" permission key.
                 strPermission = GetModulePermission("Challan(s) / Challan Register")
                 If strPermission = "Yes" Then
-                    frmChallan284.MdiParent = MdiParent
+                    frmChallan284.MdiParent = Me
                     frmChallan284.lblAssesseeNo.Text = lnAssesseeNo
                     frmChallan284.Show()
                     frmChallan284.BringToFront()
@@ -381,7 +381,7 @@ Partial Public Class MDIParent1
                     MsgBox("You don't have permission for Challan(s) / Challan Register. Contact your Admin User of e-TDS Software", MsgBoxStyle.Information)
                     Exit Sub
                 ElseIf strPermission = "Read Only" Then
-                    frmChallan284.MdiParent = MdiParent
+                    frmChallan284.MdiParent = Me
                     frmChallan284.lblAssesseeNo.Text = lnAssesseeNo
                     frmChallan284.Show()
                     frmChallan284.BringToFront()
@@ -397,19 +397,19 @@ Partial Public Class MDIParent1
                     frmChallan284.btnPrintCheque.Enabled = False
                     frmChallan284.btnRefresh.Enabled = False
                 Else
-                    frmChallan284.MdiParent = MdiParent
+                    frmChallan284.MdiParent = Me
                     frmChallan284.lblAssesseeNo.Text = lnAssesseeNo
                     frmChallan284.Show()
                     frmChallan284.BringToFront()
                 End If
             Else
-                frmChallan284.MdiParent = MdiParent
+                frmChallan284.MdiParent = Me
                 frmChallan284.lblAssesseeNo.Text = lnAssesseeNo
                 frmChallan284.Show()
                 frmChallan284.BringToFront()
             End If
         Else
-            frmChallan284.MdiParent = MdiParent
+            frmChallan284.MdiParent = Me
             frmChallan284.lblAssesseeNo.Text = lnAssesseeNo
             frmChallan284.Show()
             frmChallan284.BringToFront()
