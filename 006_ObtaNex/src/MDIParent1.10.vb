@@ -227,6 +227,8 @@ Partial Public Class MDIParent1
 
 #Region "Reports"
     Private Sub TDSReportFor3CDToolStripMenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TDSReportFor3CDToolStripMenuItem7.Click
+        frmTDSReportFor3CDMySQL.MdiParent = Me
+        frmTDSReportFor3CD.MdiParent = Me
         ' blnIsMySql selects which of two report forms opens. Both branches apply the same
         ' "Report" permission rules and disable the same two buttons in read-only mode.
         If blnIsMySql = False Then

@@ -144,6 +144,7 @@ Partial Public Class MDIParent1
     ''' setting governs both.
     ''' </summary>
     Public Sub Form16FY1819ToolStripMenuItem7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Form16FY1819ToolStripMenuItem7.Click
+        frmForm16FY1819.MdiParent = Me
         Dim strSecurityLevel As String = ""
 
         If blnEnablePasswordSecurity = True And strAccessLevel <> "Admin" Then
@@ -250,6 +251,7 @@ Partial Public Class MDIParent1
     ''' and save.
     ''' </summary>
     Private Sub Form36NewToolStripMenuItem7_Click(sender As System.Object, e As System.EventArgs) Handles Form36NewToolStripMenuItem7.Click
+        frmForm36New.MdiParent = Me
         Dim strSecurityLevel As String = ""
 
         If blnEnablePasswordSecurity = True And strAccessLevel <> "Admin" Then

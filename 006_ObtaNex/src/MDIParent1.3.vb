@@ -298,6 +298,7 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub DoNotUseFVUJarFileToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DoNotUseFVUJarFileToolStripMenuItem.Click
+        frmTDSOptions.MdiParent = Me
         ' frmTDSOptions is a default instance. Repeated clicks bring the same window forward
         ' instead of opening another.
         frmTDSOptions.Show()

@@ -23,6 +23,8 @@ Partial Class MDIParent1
     Friend WithEvents PANCorrectionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TANFormToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TANCorrectionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ITR1ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem9 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents AINApplicationToolStripMenuItem7 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Form10AToolStripMenuItem7 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Form10CCCToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

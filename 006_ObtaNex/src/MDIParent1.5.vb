@@ -35,6 +35,7 @@ Partial Public Class MDIParent1
 
    
     Private Sub PANCorrectionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PANCorrectionToolStripMenuItem.Click
+        frmPANCorrectionForm.MdiParent = Me
         ' Permission checks apply only when password security is on and the user is not Admin;
         ' otherwise the Else branch opens the form with full access.
         If blnEnablePasswordSecurity = True And strAccessLevel <> "Admin" Then
@@ -89,6 +90,7 @@ Partial Public Class MDIParent1
     ''' 64B.
     ''' </summary>
     Private Sub Form30ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Form30ToolStripMenuItem.Click
+        frmForm30.MdiParent = Me
         If blnEnablePasswordSecurity = True And strAccessLevel <> "Admin" Then
             Dim strModulePermission As String = ""
             strModulePermission = GetModulePermission("Other Form")
@@ -167,6 +169,7 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub TANCorrectionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TANCorrectionToolStripMenuItem.Click
+        frmTANDataCorrectionForm.MdiParent = Me
         If blnEnablePasswordSecurity = True And strAccessLevel <> "Admin" Then
             Dim strModulePermission As String = ""
             strModulePermission = GetModulePermission("TAN Form")
@@ -205,12 +208,14 @@ Partial Public Class MDIParent1
     ''' The challan register opens with no permission check, whatever the security setting.
     ''' </summary>
     Private Sub ChallanRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChallanRegisterToolStripMenuItem.Click
+        frmChallan.MdiParent = Me
         frmChallan.lblAssesseeNo.Text = lnAssesseeNo
         frmChallan.Show()
         frmChallan.BringToFront()
     End Sub
 
     Private Sub Form35ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Form35ToolStripMenuItem.Click
+        frmForm35.MdiParent = Me
         If blnEnablePasswordSecurity = True And strAccessLevel <> "Admin" Then
             Dim strModulePermission As String = ""
             strModulePermission = GetModulePermission("Other Form")
@@ -244,6 +249,7 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub Form12BAToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Form12BAToolStripMenuItem.Click
+        frmForm12BABulk.MdiParent = Me
         If blnEnablePasswordSecurity = True And strAccessLevel <> "Admin" Then
             Dim strModulePermission As String = ""
             ' Form 12BA is governed by the "Salary Related Form" permission.
@@ -288,6 +294,7 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub Form15CBToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Form15CBToolStripMenuItem.Click
+        frmForm15CB.MdiParent = Me
         If blnEnablePasswordSecurity = True And strAccessLevel <> "Admin" Then
             Dim strModulePermission As String = ""
             strModulePermission = GetModulePermission("Other TDS Form")
@@ -326,6 +333,7 @@ Partial Public Class MDIParent1
     ''' The TDS rate chart opens with no permission check and is not given the assessee number.
     ''' </summary>
     Private Sub TDSRateChartToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TDSRateChartToolStripMenuItem.Click
+        frmTDSChart.MdiParent = Me
         frmTDSChart.Show()
         frmTDSChart.BringToFront()
     End Sub
@@ -370,6 +378,7 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub Form64BToolStripMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Form64BToolStripMenu.Click
+        frmForm64B.MdiParent = Me
         If blnEnablePasswordSecurity = True And strAccessLevel <> "Admin" Then
             Dim strModulePermission As String = ""
             strModulePermission = GetModulePermission("Other Form")

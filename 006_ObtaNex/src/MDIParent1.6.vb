@@ -4,6 +4,7 @@ Partial Public Class MDIParent1
     Inherits System.Windows.Forms.Form
 
     Private Sub Form13ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Form13ToolStripMenuItem.Click
+        frmForm13.MdiParent = Me
         ' VB's And evaluates both operands. Permissions are checked only when password security is
         ' on and the user is not "Admin". Every other user gets the Else branch with no
         ' restrictions.
@@ -127,6 +128,7 @@ Partial Public Class MDIParent1
     End Sub
 
     Public Sub Form16SoftwareToolStripMenuItem7_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Form16SoftwareToolStripMenuItem7.Click
+        frmForm16.MdiParent = Me
         If blnEnablePasswordSecurity = True And strAccessLevel <> "Admin" Then
 
             Dim strPermissionStatus As String
@@ -192,6 +194,7 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub Form11AToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Form11AToolStripMenuItem.Click
+        frmForm11AFirmRegisteration.MdiParent = Me
         If blnEnablePasswordSecurity = True And strAccessLevel <> "Admin" Then
 
             Dim strPermissionStatus As String
@@ -260,6 +263,7 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub Form11ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Form11ToolStripMenuItem.Click
+        FormNo11FirmRegisteration.MdiParent = Me
         If blnEnablePasswordSecurity = True And strAccessLevel <> "Admin" Then
 
             Dim strPermissionStatus As String
@@ -326,6 +330,7 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub FormRegistrationOFFirm_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles FormRegistrationOFFirm.Click
+        frmRegistrationOfFirm.MdiParent = Me
         If blnEnablePasswordSecurity = True And strAccessLevel <> "Admin" Then
 
             Dim strPermissionStatus As String
@@ -393,6 +398,7 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub AINApplicationToolStripMenuItem7_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AINApplicationToolStripMenuItem7.Click
+        frmFormAIN.MdiParent = Me
         If blnEnablePasswordSecurity = True And strAccessLevel <> "Admin" Then
 
             Dim strPermissionStatus As String

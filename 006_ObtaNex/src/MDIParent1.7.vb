@@ -33,6 +33,7 @@ Partial Public Class MDIParent1
     ''' full access, a refusal message or a read-only view.
     ''' </summary>
     Private Sub Form10AToolStripMenuItem7_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Form10AToolStripMenuItem7.Click
+        frmForm10A.MdiParent = Me
         ' The permission is looked up only when password security is on and the user is not Admin.
         ' In every other case the form opens and this handler leaves all its buttons untouched.
         If blnEnablePasswordSecurity = True And strAccessLevel <> "Admin" Then
@@ -87,6 +88,7 @@ Partial Public Class MDIParent1
     ''' Form" key.
     ''' </summary>
     Private Sub LetterOfAuthorityToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LetterOfAuthorityToolStripMenuItem.Click
+        frmLetterOfAuthority.MdiParent = Me
         If blnEnablePasswordSecurity = True And strAccessLevel <> "Admin" Then
             Dim strModulePermission As String = ""
             strModulePermission = GetModulePermission("Other Form") 'Here ModulePermission and File menu name in DB should be same.
@@ -126,6 +128,7 @@ Partial Public Class MDIParent1
     ''' disables only Preview and Print; Save is not touched.
     ''' </summary>
     Private Sub FileTransferApplicationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FileTransferApplicationToolStripMenuItem.Click
+        frmFileTransferApplication.MdiParent = Me
         If blnEnablePasswordSecurity = True And strAccessLevel <> "Admin" Then
             Dim strModulePermission As String = ""
             strModulePermission = GetModulePermission("Other Form") 'Here ModulePermission and File menu name in DB should be same.
@@ -158,6 +161,7 @@ Partial Public Class MDIParent1
     ''' on.
     ''' </summary>
     Private Sub Form10BToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Form10BToolStripMenuItem.Click
+        frmForm10B.MdiParent = Me
         frmForm10B.lblAssesseeNo.Text = lnAssesseeNo
         frmForm10B.Show()
         frmForm10B.BringToFront()
@@ -167,6 +171,7 @@ Partial Public Class MDIParent1
     ''' Vakalatnama uses the same permission flow as Form 10A, under the shared "Other Form" key.
     ''' </summary>
     Private Sub VakalatnamaToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VakalatnamaToolStripMenuItem.Click
+        frmVakalatnama.MdiParent = Me
         If blnEnablePasswordSecurity = True And strAccessLevel <> "Admin" Then
             Dim strModulePermission As String = ""
             strModulePermission = GetModulePermission("Other Form") 'Here ModulePermission and File menu name in DB should be same.
@@ -205,6 +210,7 @@ Partial Public Class MDIParent1
     ''' Form 10I uses the same permission flow as Form 10A, under the shared "Other Form" key.
     ''' </summary>
     Private Sub Form10IToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Form10IToolStripMenuItem.Click
+        frmForm10I.MdiParent = Me
         If blnEnablePasswordSecurity = True And strAccessLevel <> "Admin" Then
             Dim strModulePermission As String = ""
             strModulePermission = GetModulePermission("Other Form") 'Here ModulePermission and File menu name in DB should be same.
@@ -242,6 +248,7 @@ Partial Public Class MDIParent1
     ''' on.
     ''' </summary>
     Private Sub Form29BToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Form29BToolStripMenuItem.Click
+        frmForm29B.MdiParent = Me
         frmForm29B.lblAssesseeNo.Text = lnAssesseeNo
         frmForm29B.Show()
         frmForm29B.BringToFront()
@@ -251,6 +258,7 @@ Partial Public Class MDIParent1
     ''' Form 36 uses the same permission flow as Form 10A, under the shared "Other Form" key.
     ''' </summary>
     Private Sub Form36ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Form36ToolStripMenuItem.Click
+        frmForm36.MdiParent = Me
         If blnEnablePasswordSecurity = True And strAccessLevel <> "Admin" Then
             Dim strModulePermission As String = ""
             strModulePermission = GetModulePermission("Other Form") 'Here ModulePermission and File menu name in DB should be same.
@@ -287,6 +295,7 @@ Partial Public Class MDIParent1
     ''' Form 60 uses the same permission flow as Form 10A, under the shared "Other Form" key.
     ''' </summary>
     Private Sub Form60ToolStripMenuItem7_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Form60ToolStripMenuItem7.Click
+        frmForm60.MdiParent = Me
         If blnEnablePasswordSecurity = True And strAccessLevel <> "Admin" Then
             Dim strModulePermission As String = ""
             strModulePermission = GetModulePermission("Other Form") 'Here ModulePermission and File menu name in DB should be same.
@@ -323,6 +332,7 @@ Partial Public Class MDIParent1
     ''' Form 10CCC uses the same permission flow as Form 10A, under the shared "Other Form" key.
     ''' </summary>
     Private Sub Form10CCCToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Form10CCCToolStripMenuItem.Click
+        frmForm10CCC.MdiParent = Me
         If blnEnablePasswordSecurity = True And strAccessLevel <> "Admin" Then
             Dim strModulePermission As String = ""
             strModulePermission = GetModulePermission("Other Form") 'Here ModulePermission and File menu name in DB should be same.
@@ -359,6 +369,7 @@ Partial Public Class MDIParent1
     ''' Form 10G uses the same permission flow as Form 10A, under the shared "Other Form" key.
     ''' </summary>
     Private Sub Form10GToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Form10GToolStripMenuItem.Click
+        frmForm10G.MdiParent = Me
         If blnEnablePasswordSecurity = True And strAccessLevel <> "Admin" Then
             Dim strModulePermission As String = ""
             strModulePermission = GetModulePermission("Other Form") 'Here ModulePermission and File menu name in DB should be same.
@@ -391,7 +402,7 @@ Partial Public Class MDIParent1
         End If
     End Sub
 
-    Private Sub ITR1ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ITR1ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ITR1ToolStripMenuItem.Click
         If frmAssesseeIndex.cboStatus.SelectedIndex > 0 Then
             MsgBox("ITR-1 is applicable for Individual Assessee only")
             Exit Sub

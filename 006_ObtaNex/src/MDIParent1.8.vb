@@ -54,6 +54,7 @@ Partial Public Class MDIParent1
 
     'Short Deduction Register
     Private Sub ShortDeductionRegisterToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ShortDeductionRegisterToolStripMenuItem.Click
+        frmShortDeductionRegister.MdiParent = Me
         If blnEnablePasswordSecurity = True Then
             If strAccessLevel <> "Admin" Then
                 Dim strPermission As String = ""
@@ -202,6 +203,7 @@ Partial Public Class MDIParent1
 
     'Form 34A
     Private Sub Form34AToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles Form34AToolStripMenuItem.Click
+        frmForm34A.MdiParent = Me
 
         If blnEnablePasswordSecurity = True Then
             If strAccessLevel <> "Admin" Then
@@ -258,6 +260,7 @@ Partial Public Class MDIParent1
 
 
     Public Sub CorporateReportToolStripMenuItem7_Click(sender As Object, e As EventArgs) Handles CorporateReportToolStripMenuItem7.Click
+        frmETDCorporateReport.MdiParent = Me
         ' For reports, read-only disables only export and preview.
         If blnEnablePasswordSecurity = True Then
             If strAccessLevel <> "Admin" Then

@@ -117,6 +117,7 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub TDSMailManagerToolStripMenuItem8_Click(sender As Object, e As EventArgs) Handles TDSMailManagerToolStripMenuItem8.Click
+        frmTDSMailManager.MdiParent = Me
         ' This uses the form's default instance and has no module permission check.
         frmTDSMailManager.Show()
         frmTDSMailManager.BringToFront()
@@ -131,6 +132,7 @@ Partial Public Class MDIParent1
     ''' Form 60, Form 35 and Form 61 are governed by the "Other Form" module, not "Other TDS Form".
     ''' </summary>
     Private Sub Form60NewToolStripMenuItem8_Click(sender As Object, e As EventArgs) Handles Form60NewToolStripMenuItem8.Click
+        frmForm60New.MdiParent = Me
         If (blnEnablePasswordSecurity = True) And (strAccessLevel <> "Admin") Then
             Dim AccessPermission As String = ""
             AccessPermission = GetModulePermission("Other Form")
@@ -173,6 +175,7 @@ Partial Public Class MDIParent1
     ''' This opens the Form 15G consolidated screen under the "Other TDS Form" permission.
     ''' </summary>
     Private Sub ToolStripMenuItem8_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem8.Click
+        frmForm15GSupplement.MdiParent = Me
         If (blnEnablePasswordSecurity = True) And (strAccessLevel <> "Admin") Then
             Dim AccessPermission As String = ""
             AccessPermission = GetModulePermission("Other TDS Form")
@@ -217,6 +220,7 @@ Partial Public Class MDIParent1
     ''' This follows the same permission rules as the Form 15G consolidated screen.
     ''' </summary>
     Private Sub Form15HConsolidatedToolStripMenuItem9_Click(sender As Object, e As EventArgs) Handles Form15HConsolidatedToolStripMenuItem9.Click
+        frmForm15HSupplement.MdiParent = Me
         If (blnEnablePasswordSecurity = True) And (strAccessLevel <> "Admin") Then
             Dim AccessPermission As String = ""
             AccessPermission = GetModulePermission("Other TDS Form")
@@ -253,6 +257,7 @@ Partial Public Class MDIParent1
         End If
     End Sub
     Private Sub Form35NewToolStripMenuItem9_Click(sender As Object, e As EventArgs) Handles Form35NewToolStripMenuItem9.Click
+        frmForm35New.MdiParent = Me
         If (blnEnablePasswordSecurity = True) And (strAccessLevel <> "Admin") Then
             Dim AccessPermission As String = ""
             AccessPermission = GetModulePermission("Other Form")
@@ -288,7 +293,7 @@ Partial Public Class MDIParent1
         End If
     End Sub
 
-    Private Sub ToolStripMenuItem9_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripMenuItem9_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem9.Click
         ' Only status index 0 may continue. When nothing is selected, SelectedIndex is -1, which
         ' also continues.
         If frmAssesseeIndex.cboStatus.SelectedIndex > 0 Then
@@ -332,6 +337,7 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub Form15CBNewToolStripMenuItem10_Click(sender As Object, e As EventArgs) Handles Form15CBNewToolStripMenuItem10.Click
+        frmForm15CBNew.MdiParent = Me
         If (blnEnablePasswordSecurity = True) And (strAccessLevel <> "Admin") Then
             Dim AccessPermission As String = ""
             AccessPermission = GetModulePermission("Other TDS Form")

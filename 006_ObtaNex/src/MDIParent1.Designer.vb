@@ -102,6 +102,8 @@ Partial Class MDIParent1
         Me.PANCorrectionToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.TANFormToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.TANCorrectionToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ITR1ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripMenuItem9 = New System.Windows.Forms.ToolStripMenuItem()
         Me.AINApplicationToolStripMenuItem7 = New System.Windows.Forms.ToolStripMenuItem()
         Me.Form10AToolStripMenuItem7 = New System.Windows.Forms.ToolStripMenuItem()
         Me.Form10CCCToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -803,7 +805,7 @@ Partial Class MDIParent1
         '
         'FormsToolStripMenuItem
         '
-        Me.FormsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.PANFormToolStripMenuItem, Me.PANForm49AAToolStripMenuItem, Me.PANCorrectionToolStripMenuItem, Me.TANFormToolStripMenuItem, Me.TANCorrectionToolStripMenuItem, Me.AINApplicationToolStripMenuItem7, Me.Form10AToolStripMenuItem7, Me.Form10CCCToolStripMenuItem, Me.Form10GToolStripMenuItem, Me.Form10IToolStripMenuItem, Me.Form11ToolStripMenuItem, Me.Form11AToolStripMenuItem, Me.FormRegistrationOFFirm, Me.FormNo28AToolStripMenuItem, Me.Form30ToolStripMenuItem, Me.Form34AToolStripMenuItem, Me.Form35NewToolStripMenuItem9, Me.Form35ToolStripMenuItem, Me.Form36NewToolStripMenuItem7, Me.Form36ToolStripMenuItem, Me.Form61ToolStripMenuItem10, Me.Form60NewToolStripMenuItem8, Me.Form60ToolStripMenuItem7, Me.Form64AToolStripMenuItem, Me.Form64BToolStripMenu, Me.LetterOfAuthorityToolStripMenuItem, Me.FileTransferApplicationToolStripMenuItem, Me.VakalatnamaToolStripMenuItem})
+        Me.FormsToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.PANFormToolStripMenuItem, Me.PANForm49AAToolStripMenuItem, Me.PANCorrectionToolStripMenuItem, Me.TANFormToolStripMenuItem, Me.TANCorrectionToolStripMenuItem, Me.ITR1ToolStripMenuItem, Me.ToolStripMenuItem9, Me.AINApplicationToolStripMenuItem7, Me.Form10AToolStripMenuItem7, Me.Form10CCCToolStripMenuItem, Me.Form10GToolStripMenuItem, Me.Form10IToolStripMenuItem, Me.Form11ToolStripMenuItem, Me.Form11AToolStripMenuItem, Me.FormRegistrationOFFirm, Me.FormNo28AToolStripMenuItem, Me.Form30ToolStripMenuItem, Me.Form34AToolStripMenuItem, Me.Form35NewToolStripMenuItem9, Me.Form35ToolStripMenuItem, Me.Form36NewToolStripMenuItem7, Me.Form36ToolStripMenuItem, Me.Form61ToolStripMenuItem10, Me.Form60NewToolStripMenuItem8, Me.Form60ToolStripMenuItem7, Me.Form64AToolStripMenuItem, Me.Form64BToolStripMenu, Me.LetterOfAuthorityToolStripMenuItem, Me.FileTransferApplicationToolStripMenuItem, Me.VakalatnamaToolStripMenuItem})
         Me.FormsToolStripMenuItem.Name = "FormsToolStripMenuItem"
         Me.FormsToolStripMenuItem.Size = New System.Drawing.Size(63, 24)
         Me.FormsToolStripMenuItem.Text = "Forms"
@@ -844,6 +846,18 @@ Partial Class MDIParent1
         Me.TANCorrectionToolStripMenuItem.Size = New System.Drawing.Size(712, 26)
         Me.TANCorrectionToolStripMenuItem.Text = "TAN Correction"
         Me.TANCorrectionToolStripMenuItem.Visible = False
+        '
+        'ITR1ToolStripMenuItem
+        '
+        Me.ITR1ToolStripMenuItem.Name = "ITR1ToolStripMenuItem"
+        Me.ITR1ToolStripMenuItem.Size = New System.Drawing.Size(712, 26)
+        Me.ITR1ToolStripMenuItem.Text = "ITR-1 (AY 2015-16)"
+        '
+        'ToolStripMenuItem9
+        '
+        Me.ToolStripMenuItem9.Name = "ToolStripMenuItem9"
+        Me.ToolStripMenuItem9.Size = New System.Drawing.Size(712, 26)
+        Me.ToolStripMenuItem9.Text = "ITR-1 (AY 2016-17)"
         '
         'AINApplicationToolStripMenuItem7
         '
