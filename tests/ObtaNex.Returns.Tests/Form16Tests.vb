@@ -35,7 +35,7 @@ Public Class Form16Tests
         Dim pdf = Path.Combine(Path.GetTempPath(), "h6form16-" & no & ".pdf")
         File.Delete(pdf)
         Dim before = Ui.DialogHandler
-        Ui.DialogHandler = Function(d As Form) SaveAs(d, pdf) OrElse before(d)
+        Ui.DialogHandler = Function(d As Form) AnswerFileDialog(d, pdf, "Save") OrElse before(d)
         Try
             Ui.Run(Sub() Field(Of Object)(DefaultForm("frmPreview"), "CrystalReportViewer1").ExportReport())
         Finally
@@ -45,20 +45,4 @@ Public Class Form16Tests
         Assert.StartsWith("%PDF", File.ReadAllText(pdf))
         File.Delete(pdf)
     End Sub
-
-    ''' <summary>Answers Mono's save-file dialog with the given file name.</summary>
-    Private Shared Function SaveAs(d As Form, fileName As String) As Boolean
-        Dim all = New List(Of Control)
-        Dim walk As Action(Of Control) = Sub(c)
-                                             all.Add(c)
-                                             For Each k As Control In c.Controls : walk(k) : Next
-                                         End Sub
-        walk(d)
-        Dim name = all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
-        Dim save = all.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Save")
-        If name Is Nothing OrElse save Is Nothing Then Return False
-        name.Text = fileName
-        save.PerformClick()
-        Return True
-    End Function
 End Class

@@ -38,4 +38,20 @@ Public Module Returns
     Public Function OpenForm(typeName As String) As Form
         Return Ui.Run(Function() Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.GetType().Name = typeName))
     End Function
+
+    ''' <summary>Answers Mono's open or save file dialog with the given file name (its button: Open or Save).</summary>
+    Public Function AnswerFileDialog(d As Form, fileName As String, button As String) As Boolean
+        Dim all = New List(Of Control)
+        Dim walk As Action(Of Control) = Sub(c)
+                                             all.Add(c)
+                                             For Each k As Control In c.Controls : walk(k) : Next
+                                         End Sub
+        walk(d)
+        Dim name = all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+        Dim ok = all.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = button)
+        If name Is Nothing OrElse ok Is Nothing Then Return False
+        name.Text = fileName
+        ok.PerformClick()
+        Return True
+    End Function
 End Module
