@@ -177,8 +177,8 @@ ORDER BY C.DateOfChallan"
             End If
         End If
 
-        Dim DT As DataTable = GetTable(strSqll)
-        If DT.Rows.Count > 0 Then
+        Dim DT As DataTable = If(strSqll Is Nothing, Nothing, GetTable(strSqll))
+        If DT IsNot Nothing AndAlso DT.Rows.Count > 0 Then
             ' Heading and cell-type auto-generation are off, so the SELECT column order must match
             ' the 13 designer columns. The balance must come last, at index 12.
             sprChallan.DataSource = DT
