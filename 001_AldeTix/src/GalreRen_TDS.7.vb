@@ -40,7 +40,8 @@ Partial Module GalreRen_TDS
         ETDS_STANDARD = 1
         ETDS_PROFESSIONAL = 2
         ETDS_CORPORATE = 5
-
+        ' Named by the 15G supplement's licence check (006's frmForm15GSupplement, linked); no licence carries it.
+        ETDS_UNLIMITED = 6
     End Enum
     Public Enum Status As Integer
         INDIVIDUAL = 0

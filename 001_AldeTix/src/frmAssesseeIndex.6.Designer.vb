@@ -926,7 +926,9 @@ Partial Class frmAssesseeIndex
         Me.AutoScaleDimensions = New System.Drawing.SizeF(8.0!, 16.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.AutoScroll = True
-        Me.AutoSize = True
+        ' Off: the list is always a maximized MDI child (Load), which ignores AutoSize on Windows;
+        ' under Mono an AutoSize MDI child and the MDI window manager resize each other forever.
+        Me.AutoSize = False
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(242, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(255, Byte), Integer))
         Me.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.ClientSize = New System.Drawing.Size(1924, 895)

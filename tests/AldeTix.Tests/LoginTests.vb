@@ -1,50 +1,70 @@
-' User management and login: a user made in frmUserManagement logs in through frmLoginForm, the
-' dialog the start shows (frmAssesseeIndex_Load) when password security is on.
+' User management and login with password security on: the start (frmAssesseeIndex_Load) shows
+' frmLoginForm until a login succeeds; the Admin logs in, makes a user in frmUserManagement, and
+' that user then logs in with its password after a wrong one is refused.
 Public Class LoginTests
 
-    <Fact(Skip:="Hangs under the test host here (a window stays open); left for the next session")>
-    Public Sub AUserMadeInUserManagementLogsInAndAWrongPasswordIsRefused()
-        Program.Start()
-        Sql("Delete From TDS_UserManagement Where UserName='clerk'")
-        Ui.Run(Sub()
-                   Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "UserManagementToolStripMenuItem").PerformClick()
-                   Dim users = Application.OpenForms.Cast(Of Form)().Last(Function(f) f.Name = "frmUserManagement")
-                   Dim sheet As Object = Field(Of Object)(users, "sprUser_Sheet1")
-                   Dim row As Integer = sheet.NonEmptyRowCount
-                   If sheet.RowCount <= row Then sheet.RowCount = row + 1
-                   sheet.Cells(row, 1).Text = "clerk"
-                   sheet.Cells(row, 2).Text = "clerk#1"
-                   sheet.Cells(row, 3).Text = "Admin"
-                   sheet.Cells(row, 5).Text = "No"
-                   Ctl(Of Button)(users, "btnSaveUserDetails").PerformClick()
-                   users.Close()
-               End Sub)
-        Assert.Equal("clerk#1", CStr(Sql("Select UserPassword From TDS_UserManagement Where UserName='clerk'")))
-
-        ' The start's login dialog: first a wrong password, then the right one.
-        Dim tries As New Queue(Of String)({"wrong", "clerk#1"})
+    ''' <summary>Shows the login dialog as the start does and types the user with each password in turn.</summary>
+    Private Shared Sub LogIn(user As String, ParamArray passwords() As String)
+        Dim tries As New Queue(Of String)(passwords)
+        Dim typing As Boolean
         Dim before = Ui.DialogHandler
-        Ui.Messages.Clear()
-        SetGlobal("blnLoginSuccess", False)
         Ui.DialogHandler = Function(f As Form)
-                               If f.Name <> "frmLoginForm" OrElse tries.Count = 0 OrElse Ui.Messages.Count < 2 - tries.Count Then Return False
+                               If f.Name <> "frmLoginForm" OrElse typing OrElse tries.Count = 0 Then Return False
+                               typing = True
                                Dim pwd = tries.Dequeue()
                                f.BeginInvoke(New MethodInvoker(Sub()
-                                                                   Ctl(Of TextBox)(f, "txtUserName").Text = "clerk"
+                                                                   Ctl(Of TextBox)(f, "txtUserName").Text = user
                                                                    Ctl(Of TextBox)(f, "txtPassword").Text = pwd
                                                                    Ctl(Of Button)(f, "OK").PerformClick()
+                                                                   typing = False
                                                                End Sub))
                                Return True
                            End Function
         Try
+            SetGlobal("blnLoginSuccess", False)
             Ui.Run(Sub() DefaultForm("frmLoginForm").ShowDialog(), 60)
         Finally
             Ui.DialogHandler = before
+            Ui.Run(Sub() DefaultForm("frmLoginForm").Close())
         End Try
-        Assert.Single(Ui.Messages)
-        Assert.StartsWith("User Credential Mismatch", Ui.Messages(0))
-        Assert.True(CBool(GlobalValue("blnLoginSuccess")))
-        Assert.Equal("Admin", CStr(GlobalValue("strAccessLevel")))
-        Assert.Equal("clerk", CStr(GlobalValue("strAppLoginUserName")))
+    End Sub
+
+    <Fact>
+    Public Sub WithPasswordSecurityOn_AUserMadeInUserManagementLogsIn_AndAWrongPasswordIsRefused()
+        Program.Start()
+        Dim user = "clerk" & (DateTime.Now.Ticks Mod 100000).ToString()
+        ' Password security on, as TDS Options saves it: the main window offers User Management.
+        SetGlobal("blnEnablePasswordSecurity", True)
+        Try
+            LogIn("Admin", "admin")
+            Assert.Equal("Admin", CStr(GlobalValue("strAccessLevel")))
+            Ui.Run(Sub()
+                       Dim item = Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "UserManagementToolStripMenuItem")
+                       item.Visible = True
+                       item.PerformClick()
+                       Dim users = Application.OpenForms.Cast(Of Form)().Last(Function(f) f.Name = "frmUserManagement")
+                       Dim sheet As Object = Field(Of Object)(users, "sprUser_Sheet1")
+                       Dim row As Integer = sheet.NonEmptyRowCount
+                       If sheet.RowCount <= row Then sheet.RowCount = row + 1
+                       sheet.Cells(row, 1).Text = user
+                       sheet.Cells(row, 2).Text = "clerk#1"
+                       sheet.Cells(row, 3).Text = "Admin"
+                       sheet.Cells(row, 5).Text = "No"
+                       Ctl(Of Button)(users, "btnSaveUserDetails").PerformClick()
+                       users.Close()
+                   End Sub)
+            Assert.Equal("clerk#1", CStr(Sql("Select UserPassword From TDS_UserManagement Where UserName='" & user & "'")))
+
+            Ui.Messages.Clear()
+            LogIn(user, "wrong", "clerk#1")
+            Assert.Single(Ui.Messages)
+            Assert.StartsWith("User Credential Mismatch", Ui.Messages(0))
+            Assert.True(CBool(GlobalValue("blnLoginSuccess")))
+            Assert.Equal(user, CStr(GlobalValue("strAppLoginUserName")))
+        Finally
+            SetGlobal("blnEnablePasswordSecurity", False)
+            Ui.Run(Sub() Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "UserManagementToolStripMenuItem").Visible = False)
+            Sql("Delete From TDS_UserManagement Where UserName='" & user & "'")
+        End Try
     End Sub
 End Class

@@ -4,7 +4,14 @@
 Imports MySql.Data.MySqlClient
 
 Public Module Program
-    Public Const ConnectionString As String = "Server=127.0.0.1;Port=3306;Database=TAXPROTDS;Uid=tds;Pwd=tds;SslMode=None;"
+    ''' <summary>The database the shipped settings name, which the program connects to.</summary>
+    Public ReadOnly Property ConnectionString As String
+        Get
+            Dim settings As New DataSet
+            settings.ReadXml(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ApplicationSetting.xml"))
+            Return CStr(settings.Tables(0).Select("KeyName='MYSQLConnectionString'")(0)("KeyValue"))
+        End Get
+    End Property
     Private started As Boolean
 
     ''' <summary>The program's default instance of a form (My.Forms.X), on the UI thread.</summary>

@@ -1707,3 +1707,15 @@ CREATE TABLE IF NOT EXISTS TDS_ChallanCustomList (
   SectionCode text NULL,
   PRIMARY KEY (ID)
 );
+
+-- The users of password security: the start's login (frmLoginForm) reads it before User Management
+-- (checkUserManagementTable) first makes it.
+CREATE TABLE IF NOT EXISTS TDS_UserManagement (
+  ID bigint NOT NULL AUTO_INCREMENT,
+  UserName nvarchar(50) NULL,
+  UserPassword nvarchar(500),
+  UserLevel nvarchar(100),
+  AssesseeDeletion nvarchar(100),
+  DeletionPassword nvarchar(100),
+  PRIMARY KEY (ID)
+);
