@@ -7,9 +7,13 @@ Public Class ClientListTests
         Program.Start()
         Sql("Delete From TDS_AssesseeInfo Where PAN='" & Pan & "'")
         Dim count = Function() CInt(Sql("Select Count(*) From TDS_AssesseeInfo Where PAN='" & Pan & "'"))
+        Ui.Messages.Clear()
         Ui.Run(Sub()
                    Dim list = DefaultForm("frmAssesseeIndex")
                    Ctl(Of Button)(list, "btnAdd").PerformClick()
+                   ' A PAN whose fourth letter is no holder status is refused before any name look-up.
+                   Ctl(Of TextBox)(list, "txtPAN").Text = "AAAXA1234A"
+                   Click(Ctl(Of PictureBox)(list, "picAutoFillNameFromPAN"))
                    Ctl(Of TextBox)(list, "txtPAN").Text = Pan
                    Ctl(Of TextBox)(list, "txtTAN").Text = "MUMA12345B"
                    Ctl(Of TextBox)(list, "txtFName").Text = "RAVI"
@@ -17,6 +21,7 @@ Public Class ClientListTests
                    Ctl(Of TextBox)(list, "txtCity").Text = "PUNE"
                    Ctl(Of Button)(list, "btnSave").PerformClick()
                End Sub)
+        Assert.Equal({"Invalid PAN"}, Ui.Messages)
         Assert.Equal(1, count())
         Assert.Equal("RAVI KUMAR", CStr(Sql("Select Assessee_Name From TDS_AssesseeInfo Where PAN='" & Pan & "'")))
 

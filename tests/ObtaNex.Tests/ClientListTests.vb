@@ -28,8 +28,12 @@ Public Class ClientListTests
     Public Sub Assessee_IsAddedFoundModifiedAndDeleted()
         Program.Start()
         Dim pan = "ZQXPT" & (DateTime.Now.Ticks Mod 10000).ToString("0000") & "K"
+        Ui.Messages.Clear()
         Ui.Run(Sub()
                    Click("btnAdd_Click")
+                   ' A PAN whose fourth letter is no holder status is refused before any name look-up.
+                   SetText("txtPAN", "AAAXA1234A")
+                   Click("picAutoFillNameFromPAN_Click")
                    SetText("txtPAN", pan)
                    SetText("txtTAN", "MUMZ12345Q")
                    SetText("txtFName", "Test")
@@ -37,6 +41,7 @@ Public Class ClientListTests
                    SetText("txtCity", "Pune")
                    Click("btnSave_Click")
                End Sub)
+        Assert.Equal({"Invalid PAN"}, Ui.Messages)
         Dim no = CStr(Sql("Select AssesseeNo from TDS_AssesseeInfo where PAN='" & pan & "'"))
         Assert.False(String.IsNullOrEmpty(no), "not saved; messages: " & String.Join(" | ", Ui.Messages))
         Assert.Equal("Test Deductor", CStr(Sql("Select Assessee_Name from TDS_AssesseeInfo where AssesseeNo=" & no)))
