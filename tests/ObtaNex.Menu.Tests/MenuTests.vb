@@ -2,12 +2,13 @@
 ' assessee chosen in the client list, open the form their caption names.
 Public Class MenuTests
     Private Shared assessee As String
+    Private Shared pan As String
 
     ''' <summary>Starts the program and selects one assessee (set up in the database) in the client list.</summary>
     Friend Shared Function TheAssessee() As String
         Program.Start()
         If assessee IsNot Nothing Then Return assessee
-        Dim pan = "ZQXPM" & (DateTime.Now.Ticks \ 10000 Mod 10000).ToString("0000") & "K"
+        pan = "ZQXPM" & (DateTime.Now.Ticks \ 10000 Mod 10000).ToString("0000") & "K"
         Sql("Insert into TDS_AssesseeInfo (PAN, TAN, Assessee_Name, City) values ('" & pan & "', 'PNEZ12345Q', 'Menu Deductor', 'Pune')")
         assessee = CStr(Sql("Select AssesseeNo from TDS_AssesseeInfo where PAN='" & pan & "'"))
         Ui.Run(Sub()
@@ -71,5 +72,39 @@ Public Class MenuTests
         Ui.Run(Sub() Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "ExitToolStripMenuItem").PerformClick())
         Assert.Equal({"Do you want to close the Software?"}, Ui.Messages.ToArray())
         Assert.True(Ui.Run(Function() DefaultForm("MDIParent1").Visible))
+    End Sub
+
+    <Fact>
+    Public Sub SftLogin_WithoutASavedPortalLogin_AsksForItInForm61A()
+        Dim no = TheAssessee()
+        Sql("Delete From TDS_FormLoginDetails Where AssesseeNo=" & no & " And FormName='61A'")
+        Ui.Messages.Clear()
+        Ui.Run(Sub()
+                   Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "mnuSFTLogin").PerformClick()
+                   Dim f = OpenForms("frmForm61ALogin").Single()
+                   Field(Of Button)(f, "btnLogin").PerformClick()
+                   f.Close()
+               End Sub)
+        Assert.Equal({"Please save login details in form No.61A."}, Ui.Messages.ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub AirReturn_PrintsTheFilerFromTheClientList_ThroughTheReport()
+        TheAssessee()
+        Ui.Messages.Clear()
+        Dim fields = Ui.Run(Function()
+                                Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "mnuSFTAIRReturnToolStripMenuItem").PerformClick()
+                                Dim f = OpenForms("frmForm61A").Single()
+                                Invoke(f, "btnPreview_Click", f, EventArgs.Empty)
+                                Dim rpt = GetType(ObtaNex.MDIParent1).Assembly.GetType("ObtaNex.Report").GetField("ReportToView").GetValue(Nothing)
+                                Dim shown = OpenForms("frmPreview").Where(Function(p) p.Visible).ToList()
+                                Dim texts = {"txtName", "txtPAN", "txtTAN"}.Select(Function(n) CStr(rpt.ReportDefinition.ReportObjects(n).Text)).ToList()
+                                texts.Add(CStr(shown.Count))
+                                shown.ForEach(Sub(p) p.Close())
+                                f.Close()
+                                Return texts.ToArray()
+                            End Function)
+        Assert.True(Ui.Messages.Count = 0, String.Join(" | ", Ui.Messages))
+        Assert.Equal({"MENU DEDUCTOR", pan, "PNEZ12345Q", "1"}, fields)
     End Sub
 End Class
