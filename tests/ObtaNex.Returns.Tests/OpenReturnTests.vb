@@ -1,6 +1,5 @@
 ' The client list's quarter labels open the returns (their older names frmForm24Q/26Q/27Q/27EQ are
-' the computation forms) for the selected assessee, Q1 original, loaded. The forms stay open: under
-' Mono, closing an MDI child makes the next DoEvents of the client list loop on relayout messages.
+' the computation forms) for the selected assessee, Q1 original, loaded.
 Public Class OpenReturnTests
     <Theory>
     <InlineData("lbl26Q1_Click", "frmNonSalaryTDS")>
@@ -20,5 +19,6 @@ Public Class OpenReturnTests
                    Assert.True(f.Visible)
                End Sub)
         Assert.Empty(Ui.Messages)
+        Ui.Run(Sub() f.Close())
     End Sub
 End Class

@@ -19,9 +19,6 @@ Public Module Returns
         Sql("Insert into TDS_AssesseeInfo (PAN, TAN, Assessee_Name, City) values ('" & pan & "', 'PNEZ" & n & "Q', 'Return Deductor', 'Pune')")
         Dim no = CStr(Sql("Select AssesseeNo from TDS_AssesseeInfo where PAN='" & pan & "'"))
         Ui.Run(Sub()
-                   ' The list's scrolling text moves every 10 ms: under Mono, DoEvents (which the list calls
-                   ' when an assessee is selected) never returns while such a timer is due, so it is stopped.
-                   Field(Of Timer)(List(), "Timerscroll").Stop()
                    Field(Of Control)(List(), "txtSearch").Text = pan
                    Click(List(), "PANToolStripMenuItem_Click")
                    Dim lst = Field(Of ListView)(List(), "lstList")
