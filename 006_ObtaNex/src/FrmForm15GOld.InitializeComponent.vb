@@ -241,6 +241,7 @@ Partial Class FrmForm15GOld
         Me.Label34.Name = "Label34"
         Me.Label33.AutoSize = True
         Me.Label33.Name = "Label33"
+        Me.cboSchedule.Items.AddRange(New Object() {"Schedule I", "Schedule II", "Schedule III", "Schedule IV", "Schedule V"})
         Me.cboSchedule.Name = "cboSchedule"
         Me.Label38.AutoSize = True
         Me.Label38.Name = "Label38"

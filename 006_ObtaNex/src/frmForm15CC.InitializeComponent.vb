@@ -89,6 +89,7 @@ Partial Class frmForm15CC
         Me.btnSave.Name = "btnSave"
         Me.lblAssesseeNo.AutoSize = True
         Me.lblAssesseeNo.Name = "lblAssesseeNo"
+        Me.cboQuarter.Items.AddRange(New Object() {"Q1", "Q2", "Q3", "Q4"})
         Me.cboQuarter.Name = "cboQuarter"
         Me.Label3.AutoSize = True
         Me.Label3.Name = "Label3"
@@ -168,6 +169,7 @@ Partial Class frmForm15CC
         Me.Label4.Name = "Label4"
         Me.lblFY.AutoSize = True
         Me.lblFY.Name = "lblFY"
+        Me.cboReturnType.Items.AddRange(New Object() {"Original", "Correction"})
         Me.cboReturnType.Name = "cboReturnType"
         Me.Label25.AutoSize = True
         Me.Label25.Name = "Label25"

@@ -463,6 +463,7 @@ Partial Class frmITR1
         Me.txtAgriExempt.Name = "txtAgriExempt"
         Me.Label28.AutoSize = True
         Me.Label28.Name = "Label28"
+        Me.cboResStatus.Items.AddRange(New Object() {"Resident", "Non-Resident", "R-NOR"})
         Me.cboResStatus.Name = "cboResStatus"
         Me.txtSpousePAN.Name = "txtSpousePAN"
         Me.Label30.AutoSize = True
@@ -571,6 +572,7 @@ Partial Class frmITR1
         Me.Label3.Name = "Label3"
         Me.Label1.AutoSize = True
         Me.Label1.Name = "Label1"
+        Me.cboReturnType.Items.AddRange(New Object() {"Original", "Revised"})
         Me.cboReturnType.Name = "cboReturnType"
         Me.Label4.AutoSize = True
         Me.Label4.Name = "Label4"
@@ -597,6 +599,7 @@ Partial Class frmITR1
         Me.mskDOB.Name = "mskDOB"
         Me.Label10.AutoSize = True
         Me.Label10.Name = "Label10"
+        Me.cboSex.Items.AddRange(New Object() {"Male", "Female"})
         Me.cboSex.Name = "cboSex"
         Me.Label9.AutoSize = True
         Me.Label9.Name = "Label9"
@@ -643,6 +646,7 @@ Partial Class frmITR1
         Me.cbo5A.Name = "cbo5A"
         Me.Label29.AutoSize = True
         Me.Label29.Name = "Label29"
+        Me.cboRetCode.Items.AddRange(New Object() {"11 - 139(1)", "12 - 139(4)", "13 - 142(1)", "14 - 148", "15 - 153A", "16 - 153C", "17 - 139(5)", "18 - 139(9)"})
         Me.cboRetCode.Name = "cboRetCode"
         Me.Label99.AutoSize = True
         Me.Label99.Name = "Label99"

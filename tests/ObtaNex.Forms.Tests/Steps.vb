@@ -9,12 +9,29 @@ Public Module Steps
         Invoke(owner, name, owner, EventArgs.Empty)
     End Sub
 
+    ''' <summary>Presses a button of a form as a click would: its Click handlers run, whatever their names.</summary>
+    Public Sub Press(owner As Object, button As String)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Field(Of Control)(owner, button), New Object() {EventArgs.Empty})
+    End Sub
+
     Private assessee As String
 
     ''' <summary>Adds one assessee through the client list and selects it; returns its number.</summary>
     Public Function TheAssessee() As String
+        ' The program reads dates as day/month/year (an Indian Windows): the UI thread the harness
+        ' starts is given that culture, as in AldeTix.Returns.Tests.
+        If Ui.DialogHandler Is Nothing Then Globalization.CultureInfo.DefaultThreadCurrentCulture = New Globalization.CultureInfo("en-IN")
         Program.Start()
         If assessee IsNot Nothing Then Return assessee
+        ' The program reads its art beside the running exe (here the test host's folder), as it
+        ' does its settings.
+        For Each art In {"Tick2.png", Path.Combine("ITR", "ITR1_2015.pdf"), Path.Combine("ITR", "ITR1_2016.pdf")}
+            Dim there = Path.Combine(Application.StartupPath, art)
+            If File.Exists(there) Then Continue For
+            Directory.CreateDirectory(Path.GetDirectoryName(there))
+            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, art), there)
+            AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() File.Delete(there)
+        Next
         Dim pan = "ZQXPF" & (DateTime.Now.Ticks Mod 10000).ToString("0000") & "K"
         Ui.Run(Sub()
                    Click(List(), "btnAdd_Click")
@@ -70,5 +87,40 @@ Public Module Steps
         Dim rpt = GetType(ObtaNex.MDIParent1).Assembly.GetType("ObtaNex.Report").GetField("ReportToView").GetValue(Nothing)
         Dim objs = rpt.ReportDefinition.ReportObjects
         Return CStr(objs(name).Text)
+    End Function
+    ''' <summary>Answers the next file dialog (Mono's CommonDialog.DialogForm) with this path.</summary>
+    Public Sub AnswerFileDialog(file As String)
+        Dim others = Ui.DialogHandler
+        Ui.DialogHandler = Function(f As Form)
+                               If f.GetType().Name <> "DialogForm" Then Return others(f)
+                               Dim owner = f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
+                               Dim fd = GetType(FileDialog)
+                               CType(fd.GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(owner), ComboBox).Text = file
+                               CType(fd.GetField("openSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(owner), Button).PerformClick()
+                               Ui.DialogHandler = others
+                               Return True
+                           End Function
+    End Sub
+
+    ''' <summary>
+    ''' Answers the sheet-print dialogs while it is set: the print settings are taken with OK and
+    ''' the print preview that follows is closed; the names of the dialogs shown are kept.
+    ''' </summary>
+    Public Function WatchSheetPrints() As List(Of String)
+        Dim seen As New List(Of String)
+        Dim others = Ui.DialogHandler
+        Ui.DialogHandler = Function(f As Form)
+                               If f.Name = "frmSheetPrintSettings" Then
+                                   seen.Add(f.Name)
+                                   Press(f, "cmdOk")
+                                   Return True
+                               ElseIf TypeOf f Is PrintPreviewDialog Then
+                                   seen.Add("PrintPreviewDialog")
+                                   f.Close()
+                                   Return True
+                               End If
+                               Return others(f)
+                           End Function
+        Return seen
     End Function
 End Module

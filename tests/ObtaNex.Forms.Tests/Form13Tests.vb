@@ -1,0 +1,30 @@
+' Job 3 (Form 13): the application for a lower-deduction certificate from the Other TDS Form
+' menu: filled, saved, previewed through the report stand-in, and its annexures (I for the chosen
+' income, I-A, II for the buyer) printed from their grids through the sheet-print dialogs.
+Public Class Form13Tests
+    <Fact>
+    Public Sub Form13_IsSavedAndPreviewedWithItsAnnexures()
+        Dim no = TheAssessee()
+        Dim f = OpenByMenu("Form13ToolStripMenuItem_Click", "frmForm13")
+        Dim name = "APPLICANT13 " & (DateTime.Now.Ticks Mod 100000).ToString()
+        Ui.Run(Sub()
+                   SetText(f, "txtName", name)
+                   Press(f, "btnSave")
+               End Sub)
+        Assert.Equal(no, CStr(Sql("Select AssesseeNo from TDS_Form13 where Name='" & name & "'")))
+        Ui.Run(Sub() Press(f, "btnPreview"))
+        Assert.NotNull(OpenForm("frmPreview"))
+        CloseForm("frmPreview")
+        Dim seen = WatchSheetPrints()
+        Ui.Run(Sub()
+                   Field(Of ComboBox)(f, "cboIncomeSource").SelectedIndex = 0
+                   Field(Of RadioButton)(f, "optBuyer").Checked = True
+                   For Each b In {"btnPreviewAnnexureI", "btnPreviewAnnexureIA", "btnPreviewAnnexureII"}
+                       Press(f, b)
+                   Next
+               End Sub)
+        Assert.Equal(3, seen.Where(Function(d) d = "PrintPreviewDialog").Count())
+        Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error"))
+        CloseForm("frmForm13")
+    End Sub
+End Class
