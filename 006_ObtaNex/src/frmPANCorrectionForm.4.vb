@@ -550,7 +550,7 @@ L1:
             "PAN3 nvarchar(20) NULL," &
             "VerificationName nvarchar(150) NULL," &
             "Capacity nvarchar(50) NULL," &
-            "Enclosed bigint NULL," &
+            "`Enclosed` bigint NULL," &
             "Place nvarchar(50) NULL," &
             "FormDate nvarchar(20) NULL," &
             "Chk1 int NULL," &

@@ -1,10 +1,11 @@
 ' Job 5: challans from the main window's menu: a new challan saved for the selected assessee,
-' printed through the report stand-in, and deleted again (282, 285 and 287 share this path);
-' Form 26QD (no list, one statement a month) is saved and printed.
+' printed through the report stand-in, and deleted again (282, 285, 286 and 287 share this path);
+' the challan-cum-statements 26QC and 26QD (no list, one statement a month) are saved and printed.
 Public Class ChallanTests
     <Theory>
     <InlineData("Challan282ToolStripMenuItem_Click", "frmChallan282", "282")>
     <InlineData("Challan285EqualizationLevyToolStrip_Click", "frmChallan285", "285")>
+    <InlineData("Challan286ToolStripMenuItem7_Click", "frmChallan286", "286")>
     <InlineData("Challan287ToolStrip_Click", "frmChallan287", "287")>
     Public Sub Challan_IsSavedPrintedAndDeleted(menu As String, form As String, challanNo As String)
         Dim no = TheAssessee()
@@ -30,20 +31,22 @@ Public Class ChallanTests
         CloseForm(form)
     End Sub
 
-    <Fact>
-    Public Sub Form26QD_IsSavedForTheMonthAndPrinted()
+    <Theory>
+    <InlineData("ChallancumReturn26QCToolStripMenuItem_Click", "frmForm26QC", "TDS_Form26QC", "txtLandlordPAN", "LandlordPAN")>
+    <InlineData("challan26QD_Click", "frmForm26QD", "TDS_Form26QD", "txtPayeePAN", "PayeePAN")>
+    Public Sub ChallanCumStatement_IsSavedForTheMonthAndPrinted(menu As String, form As String, table As String, panBox As String, column As String)
         Dim no = TheAssessee()
-        Dim f = OpenByMenu("challan26QD_Click", "frmForm26QD")
+        Dim f = OpenByMenu(menu, form)
         Dim payee = "ABCPE" & (DateTime.Now.Ticks Mod 10000).ToString("0000") & "Q"
         Ui.Run(Sub()
-                   SetText(f, "txtPayeePAN", payee)
-                   Click(f, "btnSave_Click")
+                   SetText(f, panBox, payee)
+                   Press(f, "btnSave")
                End Sub)
-        Assert.Equal(no, CStr(Sql("Select AssesseeNo from TDS_Form26QD where PayeePAN='" & payee & "'")))
-        Ui.Run(Sub() Click(f, "btnPrint_Click"))
+        Assert.Equal(no, CStr(Sql("Select AssesseeNo from " & table & " where " & column & "='" & payee & "'")))
+        Ui.Run(Sub() Press(f, "btnPrint"))
         Assert.NotNull(OpenForm("frmPrint"))
         Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error"))
         CloseForm("frmPrint")
-        CloseForm("frmForm26QD")
+        CloseForm(form)
     End Sub
 End Class
