@@ -31,6 +31,25 @@ Public Class ChallanTests
         CloseForm(form)
     End Sub
 
+    ' A new challan not yet saved has no ID: Delete removes nothing.
+    <Theory>
+    <InlineData("Challan282ToolStripMenuItem_Click", "frmChallan282")>
+    <InlineData("Challan285EqualizationLevyToolStrip_Click", "frmChallan285")>
+    <InlineData("Challan286ToolStripMenuItem7_Click", "frmChallan286")>
+    <InlineData("Challan287ToolStrip_Click", "frmChallan287")>
+    Public Sub UnsavedChallan_IsNotDeleted(menu As String, form As String)
+        Dim no = TheAssessee()
+        Dim f = OpenByMenu(menu, form)
+        Dim before = CLng(Sql("Select count(*) from TDS_Challan where AssesseeNo=" & no))
+        Ui.Run(Sub()
+                   Press(f, "btnNew")
+                   Press(f, "btnDelete")
+               End Sub)
+        Assert.DoesNotContain("Challan Deleted", Ui.Messages)
+        Assert.Equal(before, CLng(Sql("Select count(*) from TDS_Challan where AssesseeNo=" & no)))
+        CloseForm(form)
+    End Sub
+
     <Theory>
     <InlineData("ChallancumReturn26QCToolStripMenuItem_Click", "frmForm26QC", "TDS_Form26QC", "txtLandlordPAN", "LandlordPAN")>
     <InlineData("challan26QD_Click", "frmForm26QD", "TDS_Form26QD", "txtPayeePAN", "PayeePAN")>
@@ -47,6 +66,22 @@ Public Class ChallanTests
         Assert.NotNull(OpenForm("frmPrint"))
         Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error"))
         CloseForm("frmPrint")
+        CloseForm(form)
+    End Sub
+End Class
+
+' Issue 13's e-payment buttons of 26QC and 26QD run their handlers: in the expired demo the
+' licence check stops them before the browser automation.
+Public Class EPaymentTests
+    <Theory>
+    <InlineData("ChallancumReturn26QCToolStripMenuItem_Click", "frmForm26QC", "btnEPayment")>
+    <InlineData("challan26QD_Click", "frmForm26QD", "btnEPayment")>
+    <InlineData("challan26QD_Click", "frmForm26QD", "btnEPaymentSubSequent")>
+    Public Sub EPayment_IsHeldBackInTheExpiredDemo(menu As String, form As String, button As String)
+        TheAssessee()
+        Dim f = OpenByMenu(menu, form)
+        Ui.Run(Sub() Press(f, button))
+        Assert.Contains(Ui.Messages, Function(m) m.StartsWith("Demo Version Expired"))
         CloseForm(form)
     End Sub
 End Class

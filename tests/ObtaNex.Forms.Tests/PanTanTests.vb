@@ -26,3 +26,23 @@ Public Class PanTanTests
         CloseForm(form)
     End Sub
 End Class
+
+' The PAN applications keep a name for the card: without one nothing is saved.
+Public Class PanRuleTests
+    <Theory>
+    <InlineData("PANFormToolStripMenuItem_Click", "frmForm49A", "TDS_Form49A")>
+    <InlineData("PANForm49AAToolStripMenuItem_Click", "frmForm49AA", "TDS_Form49AA")>
+    Public Sub Application_WithoutTheCardName_IsNotSaved(menu As String, form As String, table As String)
+        Dim no = TheAssessee()
+        Dim f = OpenByMenu(menu, form)
+        Dim before = CLng(Sql("Select count(*) from " & table & " where AssesseeNo=" & no))
+        Ui.Run(Sub()
+                   Press(f, "btnNew")
+                   SetText(f, "txtAbbreviation", "")
+                   Press(f, "btnSave")
+               End Sub)
+        Assert.Contains("Abbrevation should not be blank", Ui.Messages)
+        Assert.Equal(before, CLng(Sql("Select count(*) from " & table & " where AssesseeNo=" & no)))
+        CloseForm(form)
+    End Sub
+End Class
