@@ -33,6 +33,7 @@ Public Class LoginTests
     Public Sub WithPasswordSecurityOn_AUserMadeInUserManagementLogsIn_AndAWrongPasswordIsRefused()
         Program.Start()
         Dim user = "clerk" & (DateTime.Now.Ticks Mod 100000).ToString()
+        Dim level = GlobalValue("strAccessLevel")
         ' Password security on, as TDS Options saves it: the main window offers User Management.
         SetGlobal("blnEnablePasswordSecurity", True)
         Try
@@ -48,7 +49,7 @@ Public Class LoginTests
                        If sheet.RowCount <= row Then sheet.RowCount = row + 1
                        sheet.Cells(row, 1).Text = user
                        sheet.Cells(row, 2).Text = "clerk#1"
-                       sheet.Cells(row, 3).Text = "Admin"
+                       sheet.Cells(row, 3).Text = "Clerk"
                        sheet.Cells(row, 5).Text = "No"
                        Ctl(Of Button)(users, "btnSaveUserDetails").PerformClick()
                        users.Close()
@@ -61,7 +62,13 @@ Public Class LoginTests
             Assert.StartsWith("User Credential Mismatch", Ui.Messages(0))
             Assert.True(CBool(GlobalValue("blnLoginSuccess")))
             Assert.Equal(user, CStr(GlobalValue("strAppLoginUserName")))
+
+            ' Its level has no Application Setting permission: the settings are refused.
+            Ui.Messages.Clear()
+            Ui.Run(Sub() Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "ApplicationSettingToolStripMenuItem").PerformClick())
+            Assert.Equal({"You don't have permission for Application/Database Setting. Contact your Admin User of e-TDS Software"}, Ui.Messages)
         Finally
+            SetGlobal("strAccessLevel", level)
             SetGlobal("blnEnablePasswordSecurity", False)
             Ui.Run(Sub() Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "UserManagementToolStripMenuItem").Visible = False)
             Sql("Delete From TDS_UserManagement Where UserName='" & user & "'")
