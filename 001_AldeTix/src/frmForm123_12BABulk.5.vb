@@ -52,7 +52,7 @@ Partial Public Class frmForm123_12BABulk
             Else
                 strEmployee = "`TDS_AnnualSalaryTDSTransactionNew_" & TaxPro_TDS.strTaxYear & "`"
             End If
-            If CheckTableExist(strEmployee) = True Then
+            If CheckTableExist(strEmployee.Trim("`"c)) = True Then
                 If TaxPro_TDS.blnIsMySql = False Then
                     strSql = "Select * From TDS_Form123_12BABulkMaster Where AssesseeNo =" & lblAssesseeNo.Text & " and FY='" & txtFY.Text & "'"
                     dtEmployeeData = New DataTable

@@ -30,12 +30,10 @@ Partial Public Class frmForm130_16
         ' "2024" from "2024-2025".
         sqlAY = SqlText(Microsoft.VisualBasic.Left(txtAY.Text, 4))
         CompTableName = ""
-        ' Derives the financial-year label from the four-digit start of txtAY. For example,
-        ' "2024-2025" gives 2023 & "-" & "2024", which is "2023-2024", so the source table is
-        ' TDS_AnnualSalaryTDSTransactionNew_2023-2024. The SQL Server queries wrap this name in
-        ' brackets because it contains a hyphen.
-        AssessmentYear = Microsoft.VisualBasic.Val(txtAY.Text.Substring(0, 4)) - 1 & "-" & txtAY.Text.Substring(0, 4)
-        CompTableName = "TDS_AnnualSalaryTDSTransactionNew_" & AssessmentYear
+        ' txtAY holds the year chosen in the client list (Load), the year the computation tables
+        ' are named by: "2026-2027" reads TDS_AnnualSalaryTDSTransactionNew_2026_2027.
+        AssessmentYear = txtAY.Text
+        CompTableName = "TDS_AnnualSalaryTDSTransactionNew_" & Replace(AssessmentYear, "-", "_")
         ' If the year's computation table is missing, the method stops here before any delete, and
         ' stored certificates stay untouched.
         If Not GalreRen_TDS.CheckTableExist(CompTableName) Then

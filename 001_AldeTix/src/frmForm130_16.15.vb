@@ -17,12 +17,12 @@ Partial Public Class frmForm130_16
         Dim TransactionTable As String
 
         If blnIsMySql = False Then
-            TransactionTable = "TDS_AnnualSalaryTDSTransactionNew_" & frmAssesseeIndex.cboFY.Text
+            TransactionTable = "TDS_AnnualSalaryTDSTransactionNew_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         Else
-            TransactionTable = "`TDS_AnnualSalaryTDSTransactionNew_" & frmAssesseeIndex.cboFY.Text & "`"
+            TransactionTable = "`TDS_AnnualSalaryTDSTransactionNew_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "`"
         End If
 
-        If CheckTableExist(TransactionTable) = False Then
+        If CheckTableExist(TransactionTable.Trim("`"c)) = False Then
             MsgBox("Annual Salary Details Not Present in Computation Module for Selected AY. Certificate can not be generated")
             Exit Sub
         End If

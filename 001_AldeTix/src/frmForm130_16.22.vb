@@ -33,7 +33,7 @@ Partial Public Class frmForm130_16
         End If
 
 
-        strTableName = "TDS_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text
+        strTableName = "TDSForm138_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
 
         Dim dblTaxDedQ1, dblAmtPaidQ1, dblTaxDepQ1 As Double
         dblTaxDedQ1 = 0

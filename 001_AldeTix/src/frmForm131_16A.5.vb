@@ -64,7 +64,7 @@ Partial Public Class frmForm131_16A
         End If
         strChallanTable = "TDS_ComputationChallan"
 
-        If Not CheckTableExist(strCertificateTable) Then
+        If Not CheckTableExist(strCertificateTable.Trim("["c, "]"c, "`"c)) Then
             MsgBox("TDS Data Not Present for the Selected Quarter of the AY", MsgBoxStyle.Information)
             Exit Sub
         End If

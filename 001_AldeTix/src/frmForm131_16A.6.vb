@@ -62,7 +62,7 @@ Partial Public Class frmForm131_16A
         End If
         strSQLDeposit = "TDS_ComputationChallan"
 
-        If CheckTableExist(strSQLDeduction) = False Then
+        If CheckTableExist(strSQLDeduction.Trim("`"c)) = False Then
             MsgBox("TDS Data Not Present for the Selected Quarter of the AY", vbInformation)
             Exit Sub
         End If

@@ -34,7 +34,7 @@ Partial Public Class frmForm133_27D
         Comp_ChallanTableName = "TDS_ComputationChallan"
 
 
-        If CheckTableExist(sNonSalaryTCSTable) = False Then
+        If CheckTableExist(sNonSalaryTCSTable.Trim("`"c)) = False Then
             MsgBox("TCS Data Not Present for the Selected Quarter of the AY", MsgBoxStyle.Information)
             Exit Sub
         End If
