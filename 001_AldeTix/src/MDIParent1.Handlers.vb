@@ -11,50 +11,43 @@ Partial Public Class MDIParent1
 
     ''' <summary>TDS/TCS Return menu: the Form 27EQ (143) TCS return, with the 27EQ permission as Form 27Q uses its own.</summary>
     Private Sub Form27EQ_143ToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles Form27EQ_143ToolStripMenuItem.Click
-        If blnEnablePasswordSecurity = True And strAccessLevel <> "Admin" Then
-            Dim strPermi As String = GetModulePermission("27EQ")
-            If strPermi = "No" Or strPermi = "" Then
-                MsgBox("You don't have permission for Form 27EQ. Contact your Admin User of e-TDS Software", MsgBoxStyle.Information)
-                Exit Sub
-            End If
-        End If
+        If Not MayOpen("27EQ", "Form 27EQ") Then Exit Sub
         Dim frm27EQ As New frmForm143_27EQ
-        frm27EQ.MdiParent = Me
-        frm27EQ.lblAssesseeNo.Text = lnAssesseeNo
         frm27EQ.lblOldAssesseeNo.Text = frmAssesseeIndex.lblOldAssesseeNo.Text
-        frm27EQ.Show()
-        frm27EQ.BringToFront()
+        ShowForDeductor(frm27EQ, frm27EQ.lblAssesseeNo)
     End Sub
 
     ''' <summary>Forms menu: the PAN application (Form 49A), with the "PAN Form" permission as the older program checks it.</summary>
     Private Sub PANApplicationToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PANApplicationToolStripMenuItem.Click
-        If blnEnablePasswordSecurity = True And strAccessLevel <> "Admin" Then
-            Dim strPermi As String = GetModulePermission("PAN Form")
-            If strPermi = "No" Or strPermi = "" Then
-                MsgBox("You don't have permission for PAN Form. Contact your Admin User of e-TDS Software", MsgBoxStyle.Information)
-                Exit Sub
-            End If
-        End If
+        If Not MayOpen("PAN Form", "PAN Form") Then Exit Sub
         Dim objFrm As New frmForm49A
-        objFrm.MdiParent = Me
-        objFrm.lblAssesseeNo.Text = lnAssesseeNo
-        objFrm.Show()
-        objFrm.BringToFront()
+        ShowForDeductor(objFrm, objFrm.lblAssesseeNo)
     End Sub
 
     ''' <summary>Forms menu: the TAN application (Form 49B), with the "TAN Form" permission.</summary>
     Private Sub TANApplicationToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TANApplicationToolStripMenuItem.Click
+        If Not MayOpen("TAN Form", "TAN Form") Then Exit Sub
+        Dim objFrm As New frmForm49B
+        ShowForDeductor(objFrm, objFrm.lblAssesseeNo)
+    End Sub
+
+    ''' <summary>False, with the program's message, when password security is on and a user other than Admin lacks the module's permission.</summary>
+    Private Function MayOpen(strModule As String, strCaption As String) As Boolean
         If blnEnablePasswordSecurity = True And strAccessLevel <> "Admin" Then
-            Dim strPermi As String = GetModulePermission("TAN Form")
+            Dim strPermi As String = GetModulePermission(strModule)
             If strPermi = "No" Or strPermi = "" Then
-                MsgBox("You don't have permission for TAN Form. Contact your Admin User of e-TDS Software", MsgBoxStyle.Information)
-                Exit Sub
+                MsgBox("You don't have permission for " & strCaption & ". Contact your Admin User of e-TDS Software", MsgBoxStyle.Information)
+                Return False
             End If
         End If
-        Dim objFrm As New frmForm49B
-        objFrm.MdiParent = Me
-        objFrm.lblAssesseeNo.Text = lnAssesseeNo
-        objFrm.Show()
-        objFrm.BringToFront()
+        Return True
+    End Function
+
+    ''' <summary>Shows a form as a child of the main window for the deductor selected in the client list.</summary>
+    Private Sub ShowForDeductor(frm As Form, lblAssesseeNo As Label)
+        frm.MdiParent = Me
+        lblAssesseeNo.Text = lnAssesseeNo
+        frm.Show()
+        frm.BringToFront()
     End Sub
 End Class
