@@ -15,10 +15,10 @@ Partial Public Class frm144_NonSalaryNonResidence
 
     ''' <summary>
     ''' Splits the deducted amount into tax (3,3), surcharge (4,3) and cess (5,3), rounded to whole
-    ''' rupees. The total is amount paid × rate / 100, rounded first, and the parts are derived
+    ''' rupees (to intDigits decimals when given). The total is amount paid × rate / 100, rounded first, and the parts are derived
     ''' backwards from it. A zero amount or rate gives zero in every cell.
     ''' </summary>
-    Private Sub CalculateTDSRounded(blnEC As Boolean, blnSC As Boolean, dblSCRate As Double)
+    Private Sub CalculateTDSRounded(blnEC As Boolean, blnSC As Boolean, dblSCRate As Double, Optional intDigits As Integer = 0)
 
         Dim dblAmountPaid, dblTDSRate, dblTax, dblTotal, dblSurcharge As Double
         Dim strInterestShow As String = sprEntry_Sheet1.Cells(5, 7).Text
@@ -39,9 +39,9 @@ Partial Public Class frm144_NonSalaryNonResidence
 
         ' With neither surcharge nor cess, the whole deduction is tax.
         If blnEC = False And blnSC = False Then
-            sprEntry_Sheet1.Cells(6, 3).Value = Math.Round(dblAmountPaid * dblTDSRate / 100, 0)
-            dblTotal = Math.Round(dblAmountPaid * dblTDSRate / 100, 0)
-            sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTotal, 0)
+            sprEntry_Sheet1.Cells(6, 3).Value = Math.Round(dblAmountPaid * dblTDSRate / 100, intDigits)
+            dblTotal = Math.Round(dblAmountPaid * dblTDSRate / 100, intDigits)
+            sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTotal, intDigits)
             sprEntry_Sheet1.Cells(4, 3).Value = 0
             sprEntry_Sheet1.Cells(5, 3).Value = 0
 
@@ -49,42 +49,42 @@ Partial Public Class frm144_NonSalaryNonResidence
             ' This is a string comparison. It orders financial years correctly only while the
             ' label keeps the fixed "yyyy-yyyy" shape with the starting year first.
             If lblFY.Text >= "2018-2019" Then 'cess is 4% from fy 2018-2019
-                sprEntry_Sheet1.Cells(6, 3).Value = Math.Round(dblAmountPaid * dblTDSRate / 100, 0)
-                dblTotal = Math.Round(dblAmountPaid * dblTDSRate / 100, 0)
-                sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTotal / 104 * 100, 0)
-                dblTax = Math.Round(dblTotal / 104 * 100, 0)
+                sprEntry_Sheet1.Cells(6, 3).Value = Math.Round(dblAmountPaid * dblTDSRate / 100, intDigits)
+                dblTotal = Math.Round(dblAmountPaid * dblTDSRate / 100, intDigits)
+                sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTotal / 104 * 100, intDigits)
+                dblTax = Math.Round(dblTotal / 104 * 100, intDigits)
                 sprEntry_Sheet1.Cells(4, 3).Value = 0
                 dblSurcharge = 0
                 ' The tax was found by dividing the total back out, so tax plus cess may miss the
                 ' total by a rupee. For example, a total of 10000 gives tax Round(10000 / 104 *
                 ' 100) = 9615 and cess Round(9615 * 0.04) = 385, which add to exactly 10000, so
                 ' this branch is taken.
-                If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), 0) = dblTotal Then
-                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), 0)
+                If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) = dblTotal Then
+                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)
                 Else
                     ' When tax, surcharge and rounded cess overshoot the total, the cess is cut by
                     ' the excess so the three parts add back to dblTotal.
-                    If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), 0) >= dblTotal Then
-                        sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), 0) - ((dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), 0)) - dblTotal)
+                    If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) >= dblTotal Then
+                        sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) - ((dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)) - dblTotal)
                     Else
-                        sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), 0) - (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), 0)))
+                        sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) - (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)))
                     End If
                 End If
 
             Else
-                sprEntry_Sheet1.Cells(6, 3).Value = Math.Round(dblAmountPaid * dblTDSRate / 100, 0)
-                dblTotal = Math.Round(dblAmountPaid * dblTDSRate / 100, 0)
-                sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTotal / 103 * 100, 0)
-                dblTax = Math.Round(dblTotal / 103 * 100, 0)
+                sprEntry_Sheet1.Cells(6, 3).Value = Math.Round(dblAmountPaid * dblTDSRate / 100, intDigits)
+                dblTotal = Math.Round(dblAmountPaid * dblTDSRate / 100, intDigits)
+                sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTotal / 103 * 100, intDigits)
+                dblTax = Math.Round(dblTotal / 103 * 100, intDigits)
                 sprEntry_Sheet1.Cells(4, 3).Value = 0
                 dblSurcharge = 0
-                If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), 0) = dblTotal Then
-                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), 0)
+                If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) = dblTotal Then
+                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)
                 Else
-                    If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), 0) >= dblTotal Then
-                        sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), 0) - ((dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), 0)) - dblTotal)
+                    If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) >= dblTotal Then
+                        sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) - ((dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)) - dblTotal)
                     Else
-                        sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), 0) - (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), 0)))
+                        sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) - (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)))
                     End If
                 End If
             End If
@@ -93,9 +93,9 @@ Partial Public Class frm144_NonSalaryNonResidence
             ' This branch is reached whenever blnSC is True, whether or not blnEC is set. The
             ' label must match exactly, including its three leading spaces.
             If sprEntry_Sheet1.Cells(4, 2).Text = "   No Surcharge" Then
-                sprEntry_Sheet1.Cells(6, 3).Value = Math.Round(dblAmountPaid * dblTDSRate / 100, 0)
-                dblTotal = Math.Round(dblAmountPaid * dblTDSRate / 100, 0)
-                sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTotal, 0)
+                sprEntry_Sheet1.Cells(6, 3).Value = Math.Round(dblAmountPaid * dblTDSRate / 100, intDigits)
+                dblTotal = Math.Round(dblAmountPaid * dblTDSRate / 100, intDigits)
+                sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTotal, intDigits)
                 sprEntry_Sheet1.Cells(4, 3).Value = 0
                 sprEntry_Sheet1.Cells(5, 3).Value = 0
 
@@ -107,114 +107,114 @@ Partial Public Class frm144_NonSalaryNonResidence
 
                     Case 0.05
                         If lblFY.Text >= "2018-2019" Then
-                            sprEntry_Sheet1.Cells(6, 3).Value = Math.Round(dblAmountPaid * dblTDSRate / 100, 0)
-                            dblTotal = Math.Round(dblAmountPaid * dblTDSRate / 100, 0)
+                            sprEntry_Sheet1.Cells(6, 3).Value = Math.Round(dblAmountPaid * dblTDSRate / 100, intDigits)
+                            dblTotal = Math.Round(dblAmountPaid * dblTDSRate / 100, intDigits)
                             ' 109.2 is 100 × 1.05 × 1.04. The other cases follow the same rule:
                             ' 106.08, 114.4, 116.48 and 119.6 at 4% cess, and 108.15, 105.06,
                             ' 113.3, 115.36 and 118.45 at 3%.
-                            sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTotal / 109.2 * 100, 0)
-                            dblTax = Math.Round(dblTotal / 109.2 * 100, 0)
-                            sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblTax * 0.05, 0)
+                            sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTotal / 109.2 * 100, intDigits)
+                            dblTax = Math.Round(dblTotal / 109.2 * 100, intDigits)
+                            sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblTax * 0.05, intDigits)
                             ' The surcharge is kept to two decimals here, while the cell above
                             ' gets it rounded to whole rupees. The cess test below uses this
                             ' two-decimal value, so the cess can come out fractional.
                             dblSurcharge = Math.Round((dblTax * 0.05), 2)
-                            If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), 0) = dblTotal Then
+                            If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) = dblTotal Then
 
-                                sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), 0)
+                                sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)
                             Else
-                                If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), 0) >= dblTotal Then
-                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), 0) - ((dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), 0)) - dblTotal)
+                                If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) >= dblTotal Then
+                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) - ((dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)) - dblTotal)
                                 Else
-                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), 0) - (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), 0)))
+                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) - (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)))
                                 End If
                             End If
                         Else
-                            sprEntry_Sheet1.Cells(6, 3).Value = Math.Round(dblAmountPaid * dblTDSRate / 100, 0)
-                            dblTotal = Math.Round(dblAmountPaid * dblTDSRate / 100, 0)
-                            sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTotal / 108.15 * 100, 0)
-                            dblTax = Math.Round(dblTotal / 108.15 * 100, 0)
-                            sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblTax * 0.05, 0)
+                            sprEntry_Sheet1.Cells(6, 3).Value = Math.Round(dblAmountPaid * dblTDSRate / 100, intDigits)
+                            dblTotal = Math.Round(dblAmountPaid * dblTDSRate / 100, intDigits)
+                            sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTotal / 108.15 * 100, intDigits)
+                            dblTax = Math.Round(dblTotal / 108.15 * 100, intDigits)
+                            sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblTax * 0.05, intDigits)
                             dblSurcharge = Math.Round((dblTax * 0.05), 2)
-                            If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), 0) = dblTotal Then
-                                sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), 0)
+                            If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) = dblTotal Then
+                                sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)
                             Else
-                                If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), 0) >= dblTotal Then
-                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), 0) - ((dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), 0)) - dblTotal)
+                                If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) >= dblTotal Then
+                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) - ((dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)) - dblTotal)
                                 Else
-                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), 0) - (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), 0)))
+                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) - (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)))
                                 End If
                             End If
                         End If
 
                     Case 0.02
                         If lblFY.Text >= "2018-2019" Then
-                            sprEntry_Sheet1.Cells(6, 3).Value = Math.Round(dblAmountPaid * dblTDSRate / 100, 0)
-                            dblTotal = Math.Round(dblAmountPaid * dblTDSRate / 100, 0)
-                            sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTotal / 106.08 * 100, 0)
-                            dblTax = Math.Round(dblTotal / 106.08 * 100, 0)
-                            sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblTax * 0.02, 0)
+                            sprEntry_Sheet1.Cells(6, 3).Value = Math.Round(dblAmountPaid * dblTDSRate / 100, intDigits)
+                            dblTotal = Math.Round(dblAmountPaid * dblTDSRate / 100, intDigits)
+                            sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTotal / 106.08 * 100, intDigits)
+                            dblTax = Math.Round(dblTotal / 106.08 * 100, intDigits)
+                            sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblTax * 0.02, intDigits)
                             dblSurcharge = Math.Round((dblTax * 0.02), 2)
-                            If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), 0) = dblTotal Then
-                                sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), 0)
+                            If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) = dblTotal Then
+                                sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)
                             Else
-                                If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), 0) >= dblTotal Then
-                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), 0) - ((dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), 0)) - dblTotal)
+                                If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) >= dblTotal Then
+                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) - ((dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)) - dblTotal)
                                 Else
-                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), 0) - (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), 0)))
+                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) - (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)))
                                 End If
                             End If
                         Else
-                            sprEntry_Sheet1.Cells(6, 3).Value = Math.Round(dblAmountPaid * dblTDSRate / 100, 0)
-                            dblTotal = Math.Round(dblAmountPaid * dblTDSRate / 100, 0)
-                            sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTotal / 105.06 * 100, 0)
-                            dblTax = Math.Round(dblTotal / 105.06 * 100, 0)
-                            sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblTax * 0.02, 0)
+                            sprEntry_Sheet1.Cells(6, 3).Value = Math.Round(dblAmountPaid * dblTDSRate / 100, intDigits)
+                            dblTotal = Math.Round(dblAmountPaid * dblTDSRate / 100, intDigits)
+                            sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTotal / 105.06 * 100, intDigits)
+                            dblTax = Math.Round(dblTotal / 105.06 * 100, intDigits)
+                            sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblTax * 0.02, intDigits)
                             dblSurcharge = Math.Round((dblTax * 0.02), 2)
-                            If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), 0) = dblTotal Then
-                                sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), 0)
+                            If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) = dblTotal Then
+                                sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)
                             Else
-                                If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), 0) >= dblTotal Then
-                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), 0) - ((dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), 0)) - dblTotal)
+                                If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) >= dblTotal Then
+                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) - ((dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)) - dblTotal)
                                 Else
-                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), 0) - (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), 0)))
+                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) - (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)))
                                 End If
                             End If
                         End If
                     Case 0.1
                         If lblFY.Text >= "2018-2019" Then
-                            sprEntry_Sheet1.Cells(6, 3).Value = Math.Round(dblAmountPaid * dblTDSRate / 100, 0)
-                            dblTotal = Math.Round(dblAmountPaid * dblTDSRate / 100, 0)
+                            sprEntry_Sheet1.Cells(6, 3).Value = Math.Round(dblAmountPaid * dblTDSRate / 100, intDigits)
+                            dblTotal = Math.Round(dblAmountPaid * dblTDSRate / 100, intDigits)
                             ' The divisor is 100 × (1 + surcharge) × (1 + cess): 100 × 1.10 × 1.04
                             ' = 114.4. A total of 10000 gives tax 8741 and surcharge 874.1. The
                             ' cess rounds to 385, and the sum of 10000.1 cuts it to 384.9.
-                            sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTotal / 114.4 * 100, 0)
-                            dblTax = Math.Round(dblTotal / 114.4 * 100, 0)
-                            sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblTax * 0.1, 0)
+                            sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTotal / 114.4 * 100, intDigits)
+                            dblTax = Math.Round(dblTotal / 114.4 * 100, intDigits)
+                            sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblTax * 0.1, intDigits)
                             dblSurcharge = Math.Round((dblTax * 0.1), 2)
-                            If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), 0) = dblTotal Then
-                                sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), 0)
+                            If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) = dblTotal Then
+                                sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)
                             Else
-                                If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), 0) >= dblTotal Then
-                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), 0) - ((dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), 0)) - dblTotal)
+                                If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) >= dblTotal Then
+                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) - ((dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)) - dblTotal)
                                 Else
-                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), 0) - (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), 0)))
+                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) - (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)))
                                 End If
                             End If
                         Else
-                            sprEntry_Sheet1.Cells(6, 3).Value = Math.Round(dblAmountPaid * dblTDSRate / 100, 0)
-                            dblTotal = Math.Round(dblAmountPaid * dblTDSRate / 100, 0)
-                            sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTotal / 113.3 * 100, 0)
-                            dblTax = Math.Round(dblTotal / 113.3 * 100, 0)
-                            sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblTax * 0.1, 0)
+                            sprEntry_Sheet1.Cells(6, 3).Value = Math.Round(dblAmountPaid * dblTDSRate / 100, intDigits)
+                            dblTotal = Math.Round(dblAmountPaid * dblTDSRate / 100, intDigits)
+                            sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTotal / 113.3 * 100, intDigits)
+                            dblTax = Math.Round(dblTotal / 113.3 * 100, intDigits)
+                            sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblTax * 0.1, intDigits)
                             dblSurcharge = Math.Round((dblTax * 0.1), 2)
-                            If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), 0) = dblTotal Then
-                                sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), 0)
+                            If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) = dblTotal Then
+                                sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)
                             Else
-                                If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), 0) >= dblTotal Then
-                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), 0) - ((dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), 0)) - dblTotal)
+                                If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) >= dblTotal Then
+                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) - ((dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)) - dblTotal)
                                 Else
-                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), 0) - (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), 0)))
+                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) - (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)))
                                 End If
                             End If
                         End If
@@ -222,70 +222,70 @@ Partial Public Class frm144_NonSalaryNonResidence
 
                     Case 0.12
                         If lblFY.Text >= "2018-2019" Then
-                            sprEntry_Sheet1.Cells(6, 3).Value = Math.Round(dblAmountPaid * dblTDSRate / 100, 0)
-                            dblTotal = Math.Round(dblAmountPaid * dblTDSRate / 100, 0)
-                            sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTotal / 116.48 * 100, 0)
-                            dblTax = Math.Round(dblTotal / 116.48 * 100, 0)
-                            sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblTax * 0.12, 0)
+                            sprEntry_Sheet1.Cells(6, 3).Value = Math.Round(dblAmountPaid * dblTDSRate / 100, intDigits)
+                            dblTotal = Math.Round(dblAmountPaid * dblTDSRate / 100, intDigits)
+                            sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTotal / 116.48 * 100, intDigits)
+                            dblTax = Math.Round(dblTotal / 116.48 * 100, intDigits)
+                            sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblTax * 0.12, intDigits)
                             dblSurcharge = Math.Round((dblTax * 0.12), 2)
-                            If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), 0) = dblTotal Then
-                                sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), 0)
+                            If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) = dblTotal Then
+                                sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)
                             Else
-                                If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), 0) >= dblTotal Then
-                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), 0) - ((dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), 0)) - dblTotal)
+                                If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) >= dblTotal Then
+                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) - ((dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)) - dblTotal)
                                 Else
-                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), 0) - (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), 0)))
+                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) - (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)))
                                 End If
                             End If
                         Else
-                            sprEntry_Sheet1.Cells(6, 3).Value = Math.Round(dblAmountPaid * dblTDSRate / 100, 0)
-                            dblTotal = Math.Round(dblAmountPaid * dblTDSRate / 100, 0)
-                            sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTotal / 115.36 * 100, 0)
-                            dblTax = Math.Round(dblTotal / 115.36 * 100, 0)
-                            sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblTax * 0.12, 0)
+                            sprEntry_Sheet1.Cells(6, 3).Value = Math.Round(dblAmountPaid * dblTDSRate / 100, intDigits)
+                            dblTotal = Math.Round(dblAmountPaid * dblTDSRate / 100, intDigits)
+                            sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTotal / 115.36 * 100, intDigits)
+                            dblTax = Math.Round(dblTotal / 115.36 * 100, intDigits)
+                            sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblTax * 0.12, intDigits)
                             dblSurcharge = Math.Round((dblTax * 0.12), 2)
-                            If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), 0) = dblTotal Then
-                                sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), 0)
+                            If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) = dblTotal Then
+                                sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)
                             Else
-                                If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), 0) >= dblTotal Then
-                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), 0) - ((dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), 0)) - dblTotal)
+                                If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) >= dblTotal Then
+                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) - ((dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)) - dblTotal)
                                 Else
-                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), 0) - (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), 0)))
+                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) - (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)))
                                 End If
                             End If
                         End If
 
                     Case 0.15
                         If lblFY.Text >= "2018-2019" Then
-                            sprEntry_Sheet1.Cells(6, 3).Value = Math.Round(dblAmountPaid * dblTDSRate / 100, 0)
-                            dblTotal = Math.Round(dblAmountPaid * dblTDSRate / 100, 0)
-                            sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTotal / 119.6 * 100, 0)
-                            dblTax = Math.Round(dblTotal / 119.6 * 100, 0)
-                            sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblTax * 0.15, 0)
+                            sprEntry_Sheet1.Cells(6, 3).Value = Math.Round(dblAmountPaid * dblTDSRate / 100, intDigits)
+                            dblTotal = Math.Round(dblAmountPaid * dblTDSRate / 100, intDigits)
+                            sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTotal / 119.6 * 100, intDigits)
+                            dblTax = Math.Round(dblTotal / 119.6 * 100, intDigits)
+                            sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblTax * 0.15, intDigits)
                             dblSurcharge = Math.Round((dblTax * 0.15), 2)
-                            If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), 0) = dblTotal Then
-                                sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), 0)
+                            If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) = dblTotal Then
+                                sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)
                             Else
-                                If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), 0) >= dblTotal Then
-                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), 0) - ((dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), 0)) - dblTotal)
+                                If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) >= dblTotal Then
+                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) - ((dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)) - dblTotal)
                                 Else
-                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), 0) - (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), 0)))
+                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) - (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)))
                                 End If
                             End If
                         Else
-                            sprEntry_Sheet1.Cells(6, 3).Value = Math.Round(dblAmountPaid * dblTDSRate / 100, 0)
-                            dblTotal = Math.Round(dblAmountPaid * dblTDSRate / 100, 0)
-                            sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTotal / 118.45 * 100, 0)
-                            dblTax = Math.Round(dblTotal / 118.45 * 100, 0)
-                            sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblTax * 0.15, 0)
+                            sprEntry_Sheet1.Cells(6, 3).Value = Math.Round(dblAmountPaid * dblTDSRate / 100, intDigits)
+                            dblTotal = Math.Round(dblAmountPaid * dblTDSRate / 100, intDigits)
+                            sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTotal / 118.45 * 100, intDigits)
+                            dblTax = Math.Round(dblTotal / 118.45 * 100, intDigits)
+                            sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblTax * 0.15, intDigits)
                             dblSurcharge = Math.Round((dblTax * 0.15), 2)
-                            If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), 0) = dblTotal Then
-                                sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), 0)
+                            If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) = dblTotal Then
+                                sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)
                             Else
-                                If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), 0) >= dblTotal Then
-                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), 0) - ((dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), 0)) - dblTotal)
+                                If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) >= dblTotal Then
+                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) - ((dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)) - dblTotal)
                                 Else
-                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), 0) - (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), 0)))
+                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) - (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)))
                                 End If
                             End If
                         End If
@@ -293,9 +293,9 @@ Partial Public Class frm144_NonSalaryNonResidence
                     ' Used for unlisted surcharge rates. The whole deduction is booked as tax.
                     Case Else
 
-                        sprEntry_Sheet1.Cells(6, 3).Value = Math.Round(dblAmountPaid * dblTDSRate / 100, 0)
-                        dblTotal = Math.Round(dblAmountPaid * dblTDSRate / 100, 0)
-                        sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTotal, 0)
+                        sprEntry_Sheet1.Cells(6, 3).Value = Math.Round(dblAmountPaid * dblTDSRate / 100, intDigits)
+                        dblTotal = Math.Round(dblAmountPaid * dblTDSRate / 100, intDigits)
+                        sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTotal, intDigits)
                         sprEntry_Sheet1.Cells(4, 3).Value = 0
                         sprEntry_Sheet1.Cells(5, 3).Value = 0
                 End Select

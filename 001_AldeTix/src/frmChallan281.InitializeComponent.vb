@@ -116,7 +116,7 @@ Partial Class frmChallan281
         Me.txtPhone = New System.Windows.Forms.TextBox With {.Name = "txtPhone", .Width = 160}
         Me.Label12 = New System.Windows.Forms.Label With {.Name = "Label12", .Text = "Label12", .AutoSize = True}
         Me.sprList.Sheets.Add(Me.sprList_Sheet1)
-        Dim buttons As FlowLayoutPanel = Flow(Me.radNonCompany, Me.radCompany, Me.btnEPaymentWeb, Me.btnCustomize, Me.btnCancelCustomList, Me.btnSaveCustomeList, Me.btnRefresh, Me.btnBankMaster, Me.btnClose, Me.btnPrintCheque, Me.btnDelete, Me.btnPrint, Me.btnPreview, Me.btnSave, Me.btnNew, Me.radRegularAssessment, Me.radTaxPayer)
+        Dim buttons As FlowLayoutPanel = Flow(Pair(Me.radNonCompany, Me.radCompany), Me.btnEPaymentWeb, Me.btnCustomize, Me.btnCancelCustomList, Me.btnSaveCustomeList, Me.btnRefresh, Me.btnBankMaster, Me.btnClose, Me.btnPrintCheque, Me.btnDelete, Me.btnPrint, Me.btnPreview, Me.btnSave, Me.btnNew, Pair(Me.radRegularAssessment, Me.radTaxPayer))
         buttons.Dock = DockStyle.Bottom
         buttons.Height = 70
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Flow(Me.cboState, Me.txtPin, Me.txtAddress5, Me.txtAddress4, Me.txtAddress3, Me.txtAddress2, Me.txtAddress1, Me.Label11, Me.txtName, Me.cboAY, Me.txtPAN, Me.txtTAN, Me.Label10, Me.Label9, Me.Label8, Me.Label7, Me.Label6, Me.Label5, Me.Label4, Me.Label1, Me.Label2, Me.lblChallanID, Me.lblAssesseeNo, Me.Label3, Me.cboChallanList, Me.txtTop, Me.txtLeft, Me.Label37, Me.Label36, Me.chkSelectALL, Me.sprList, Me.chkHideBarcode, Me.txtPaymentBank, Me.Label38, Me.Label22, Me.cboResStatus, Me.Label82, Me.txtChallanNo, Me.Label35, Me.mskPaymentDate, Me.Label34, Me.txtBSRCode, Me.Label33, Me.cboPaymentBank, Me.Label32, Me.Label31, Me.mskChallanDate, Me.mskChequeDate, Me.cboBankName, Me.txtChequeNo, Me.Label30, Me.Label29, Me.Label28, Me.Label27, Me.Label26, Me.Label25, Me.Label24, Me.Label23, Me.lblCess, Me.Label21, Me.Label20, Me.Label19, Me.txtTotal, Me.txtOther, Me.txtPenalty, Me.txtInterest, Me.txtEduCess, Me.txtSurcharge, Me.txtFees, Me.txtIncomeTax, Me.Label18, Me.Label17, Me.cboQuarter, Me.Label16, Me.cboNatureOfPayment, Me.Label15, Me.txtEmail, Me.Label14, Me.txtMobile, Me.Label13, Me.txtPhone, Me.Label12), buttons})
@@ -127,6 +127,15 @@ Partial Class frmChallan281
     Private Function Flow(ParamArray items() As System.Windows.Forms.Control) As System.Windows.Forms.FlowLayoutPanel
         Dim panel As New System.Windows.Forms.FlowLayoutPanel With {.Dock = System.Windows.Forms.DockStyle.Fill}
         panel.Controls.AddRange(items)
+        Return panel
+    End Function
+
+    ' The two radio buttons of one choice (deductee type, minor head) in a panel of their own, so
+    ' that each pair is a group apart.
+    Private Function Pair(ParamArray items() As System.Windows.Forms.Control) As System.Windows.Forms.FlowLayoutPanel
+        Dim panel As System.Windows.Forms.FlowLayoutPanel = Flow(items)
+        panel.Dock = System.Windows.Forms.DockStyle.None
+        panel.AutoSize = True
         Return panel
     End Function
 End Class

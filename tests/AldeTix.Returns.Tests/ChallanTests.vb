@@ -1,4 +1,5 @@
-' Challan 280 (income tax payment) and the challan register, from the Challan menu.
+' Challans 280 (income tax payment) and 281 (TDS/TCS payment), the challan register and the
+' consumed and balance challan report, from the Challan menu.
 Public Class ChallanTests
     <Fact>
     Public Sub Challan280_NewSavePreviewDelete()
@@ -33,5 +34,97 @@ Public Class ChallanTests
         Assert.Contains("Challan Deleted", Ui.Messages)
         Assert.Equal(0L, CLng(Sql("Select Count(*) From TDS_Challan Where AssesseeNo=" & no)))
         Deductor.CloseChildren()
+    End Sub
+
+    <Fact>
+    Public Sub Challan281_NewSavePrintDelete()
+        Dim no = Deductor.Selected()
+        Sql("Delete From TDS_Challan Where AssesseeNo=" & no)
+        Ui.Run(Sub() Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Challan281ToolStripMenuItem1").PerformClick())
+        Ui.Messages.Clear()
+        Ui.Run(Sub()
+                   Dim f = DefaultForm("frmChallan281")
+                   Ctl(Of Button)(f, "btnNew").PerformClick()
+                   Ctl(Of ComboBox)(f, "cboQuarter").Text = "Q1"
+                   Ctl(Of RadioButton)(f, "radCompany").Checked = True
+                   Ctl(Of TextBox)(f, "txtIncomeTax").Text = "5000"
+                   Ctl(Of TextBox)(f, "txtInterest").Text = "75"
+                   Ctl(Of Button)(f, "btnSave").PerformClick()
+               End Sub)
+        Assert.Empty(Ui.Messages)
+        ' Saved as a 281 challan on account of company deductees, its total the sum of the amounts.
+        Assert.Equal("0020", CStr(Sql("Select MajorHead From TDS_Challan Where AssesseeNo=" & no & " And ChallanNo='281' And Quarter='Q1'")))
+        Assert.Equal(5075.0, CDbl(Sql("Select Total From TDS_Challan Where AssesseeNo=" & no)))
+
+        ' Print fills the challan report through the report stand-in and opens the print window.
+        Dim printed = Ui.Run(Function()
+                                 Ctl(Of Button)(DefaultForm("frmChallan281"), "btnPrint").PerformClick()
+                                 Dim objects = AldeTix.Report.ReportToView.ReportDefinition.ReportObjects
+                                 Return {CType(objects("txtTAN"), CrystalDecisions.CrystalReports.Engine.TextObject).Text,
+                                         CType(objects("txtPayerOnAccount"), CrystalDecisions.CrystalReports.Engine.TextObject).Text,
+                                         CStr(DefaultForm("frmPrint").Visible)}
+                             End Function)
+        Assert.Equal({Deductor.Tan, "Company Deductees", "True"}, printed)
+
+        ' Delete removes the challan shown and says so.
+        Ui.Run(Sub() Ctl(Of Button)(DefaultForm("frmChallan281"), "btnDelete").PerformClick())
+        Assert.Equal({"Challan Deleted"}, Ui.Messages)
+        Assert.Equal(0L, CLng(Sql("Select Count(*) From TDS_Challan Where AssesseeNo=" & no)))
+        Deductor.CloseChildren()
+    End Sub
+
+    <Fact>
+    Public Sub Register_ListsSavedChallansInWordsAndSavesTheirBankDetails()
+        Dim no = Deductor.Selected()
+        Sql("Delete From TDS_Challan Where AssesseeNo=" & no)
+        Sql("Insert Into TDS_Challan (AssesseeNo, ChallanNo, AY, MajorHead, MinorHead, Total) Values (" & no & ", '280', '2026-2027', '0021', '300', 4200)")
+        Dim id = CLng(Sql("Select ChallanID From TDS_Challan Where AssesseeNo=" & no))
+        Ui.Messages.Clear()
+        Dim heads = Ui.Run(Function()
+                               Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "ChallanRegisterToolStripMenuItem").PerformClick()
+                               Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(DefaultForm("frmChallan"), "sprChallanDetails1_Sheet1")
+                               Dim row = Enumerable.Range(0, sheet.RowCount).First(Function(r) sheet.Cells(r, 0).Text = CStr(id))
+                               sheet.Cells(row, 19).Text = "00042"
+                               Ctl(Of Button)(DefaultForm("frmChallan"), "btnSave").PerformClick()
+                               Return {sheet.Cells(row, 3).Text, sheet.Cells(row, 10).Text, sheet.Cells(row, 11).Text}
+                           End Function)
+        ' The codes of a 280 challan read in words; the serial number typed in is saved.
+        Assert.Equal({"RETURNS TESTER", "INCOME TAX (OTHER THAN COMPANIES)", "Self Assessment Tax"}, heads)
+        Assert.Equal({"Data Saved Successfully"}, Ui.Messages)
+        Assert.Equal("00042", CStr(Sql("Select ChallanSrNo From TDS_Challan Where ChallanID=" & id)))
+        Deductor.CloseChildren()
+    End Sub
+
+    <Fact>
+    Public Sub ConsumedAndBalanceReport_SetsWhatTheDeducteesUsedAgainstEachChallan()
+        Dim no = Deductor.Selected()
+        ' A saved Form 140 quarter of a year of its own (the tables the return keeps per quarter):
+        ' one challan of 10000 tax, two deductee rows paid from it.
+        Dim challans = "TDS140_Form26QChallan_2019_2020_Q1", deductees = "TDS_Form140_26QTDS_2019_2020_Q1"
+        Sql("Drop Table If Exists " & challans) : Sql("Drop Table If Exists " & deductees)
+        Sql("Create Table " & challans & " (AssesseeNo bigint, ReturnType varchar(20), SrNo int, TDS double, Interest double, Fees double, Other double, TotalTaxDeposited double, ModeOfDeposit varchar(5), BankBranchCodeReceiptNo varchar(10), ChallanDDOSNo varchar(10), DateOfChallan varchar(10), MinorHead varchar(5))")
+        Sql("Create Table " & deductees & " (AssesseeNo bigint, ReturnType varchar(20), ChallanRowNo int, TotalTaxDeposited double)")
+        Try
+            Sql("Insert Into " & challans & " Values (" & no & ", 'Original', 1, 10000, 100, 0, 0, 10100, 'B', '0510001', '00017', '07/05/2019', '200')")
+            Sql("Insert Into " & deductees & " Values (" & no & ", 'Original', 1, 6000), (" & no & ", 'Original', 1, 1500), (" & no & ", 'Revised', 1, 900)")
+            Ui.Messages.Clear()
+            Dim row = Ui.Run(Function()
+                                 Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "ChallanReportToolStripMenuItem").PerformClick()
+                                 Dim f = DefaultForm("frmChallanReport")
+                                 Ctl(Of ComboBox)(f, "cboTY").Text = "2019-2020"
+                                 Ctl(Of ComboBox)(f, "cboReturnType").Text = "Original"
+                                 Ctl(Of ComboBox)(f, "cboQuater").Text = "Q1"
+                                 Ctl(Of ComboBox)(f, "cboForm").Text = "140"
+                                 Ctl(Of Button)(f, "btnViewData").PerformClick()
+                                 Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprChallan_Sheet1")
+                                 Return {sheet.Cells(0, 9).Text, CStr(Val(sheet.Cells(0, 12).Value)), CStr(Val(sheet.Cells(0, 13).Value)), sheet.Rows(0).BackColor.Name}
+                             End Function)
+            ' Only the original return's rows count as used; the balance row is marked green.
+            Assert.Equal({"00017", "7500", "2500", "LightGreen"}, row)
+            Assert.Equal({"Data load successfully."}, Ui.Messages)
+        Finally
+            Sql("Drop Table If Exists " & challans) : Sql("Drop Table If Exists " & deductees)
+            Deductor.CloseChildren()
+        End Try
     End Sub
 End Class

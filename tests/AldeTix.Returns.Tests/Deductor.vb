@@ -1,8 +1,11 @@
 ' A deductor saved through the client list and selected there, as the user does before opening a
 ' return; the forms then take its number from the client list (lnAssesseeNo).
 Public Module Deductor
-    Public Const Pan As String = "AAAPR7777R"
-    Public Const Tan As String = "PNER77777R"
+    ' Each test project that links this file has a deductor of its own (its digits from the
+    ' project's name), so that runs of several projects may go at once on the one database.
+    Private ReadOnly Code As Integer = GetType(Deductor).Assembly.GetName().Name.Select(Function(c, i) (i + 1) * AscW(c)).Sum() Mod 9000 + 1000
+    Public ReadOnly Pan As String = "AAAPR" & Code & "R"
+    Public ReadOnly Tan As String = "PNER" & Code & "7R"
     Private no As Long
 
     ''' <summary>Starts the program, saves the deductor once and selects it in the client list.</summary>
@@ -45,12 +48,10 @@ Public Module Deductor
         Ui.Run(Sub()
                    Dim list = DefaultForm("frmAssesseeIndex")
                    Dim lst = Ctl(Of ListView)(list, "lstList")
-                   Dim item = lst.Items.Cast(Of ListViewItem)().FirstOrDefault(Function(i) i.Text = "RETURNS TESTER")
-                   If item Is Nothing Then
-                       Ctl(Of TextBox)(list, "txtSearch").Text = Pan
-                       Field(Of ToolStripMenuItem)(list, "PANToolStripMenuItem").PerformClick()
-                       item = lst.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "RETURNS TESTER")
-                   End If
+                   ' Found by its PAN: other projects' deductors bear the same name.
+                   Ctl(Of TextBox)(list, "txtSearch").Text = Pan
+                   Field(Of ToolStripMenuItem)(list, "PANToolStripMenuItem").PerformClick()
+                   Dim item = lst.Items.Cast(Of ListViewItem)().First(Function(i) i.Text = "RETURNS TESTER")
                    lst.SelectedItems.Clear()
                    item.Selected = True
                    Click(lst)

@@ -63,4 +63,20 @@ Public Class Form141Tests
         Assert.Equal({"Data Saved Successfully"}, Ui.Messages)
         Assert.Equal("AAAPS2222S", CStr(Sql("Select TransferorPAN From `Form 26QB` Where AssesseeNo=" & no & " And TransfereePAN='AAAPB1111B'")))
     End Sub
+
+    <Fact>
+    Public Sub Print_FillsTheChallanReportInLandscape()
+        Deductor.Selected()
+        Ui.Messages.Clear()
+        Dim printed = Ui.Run(Function()
+                                 Dim f = Open()
+                                 Ctl(Of MaskedTextBox)(f, "txtTransfereePAN").Text = "AAAPB1111B"
+                                 Click(Ctl(Of Button)(f, "btnPrint"))
+                                 Dim doc = AldeTix.Report.ReportToView
+                                 Return {CType(doc.ReportDefinition.ReportObjects("txtPAN"), CrystalDecisions.CrystalReports.Engine.TextObject).Text,
+                                         doc.PrintOptions.PaperOrientation.ToString(), CStr(DefaultForm("frmPrint").Visible)}
+                             End Function)
+        Assert.Equal({"AAAPB1111B", "Landscape", "True"}, printed)
+        Assert.Empty(Ui.Messages)
+    End Sub
 End Class

@@ -1,5 +1,6 @@
 ' Form 144 (27Q) non-resident return: choosing a deductee in the entry grid's list fills the
-' cells that depend on it from the deductee master.
+' cells that depend on it from the deductee master; a row typed into the grid is saved to the
+' year's table, and a row without an amount gets the form's message.
 Public Class Form144Tests
     <Fact>
     Public Sub ChoosingADeductee_FillsItsDetails()
@@ -21,6 +22,46 @@ Public Class Form144Tests
                            End Function)
         Assert.Equal({"AAACO1234C", "Foreign Company", "Non Resident", "HEAD OFFICE", "Y", "1"}, cells)
         Assert.Empty(Ui.Messages)
+        Deductor.CloseChildren()
+    End Sub
+
+    Private Const Table As String = "TDSForm144_NonResidentTDSTransaction_2026_2027"
+
+    ' Opens Form 144 for Q1 from the client list, types a row into its entry grid and saves it (F5).
+    Private Shared Function EnterRow(amount As Object) As Long
+        Dim no = Deductor.Selected()
+        Sql("Delete From " & Table & " Where AssesseeNo=" & no)
+        Ui.Messages.Clear()
+        Ui.Run(Sub()
+                   Click(Ctl(Of Label)(DefaultForm("frmAssesseeIndex"), "lbl27Q1"))
+                   Dim f = DefaultForm("MDIParent1").ActiveMdiChild
+                   Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprEntry_Sheet1")
+                   sheet.Cells(2, 1).Value = "OVERSEAS LICENSOR"
+                   sheet.Cells(3, 5).Value = "AAACL5678L"
+                   sheet.Cells(3, 1).Value = "195-Other sums payable to a non-resident"
+                   sheet.Cells(0, 1).Value = "20/06/2026"
+                   sheet.Cells(1, 1).Value = "20/06/2026"
+                   sheet.Cells(5, 1).Value = amount
+                   Ctl(Of Button)(f, "btnF5").PerformClick()
+               End Sub)
+        Return no
+    End Function
+
+    <Fact>
+    Public Sub DeducteeRow_IsSavedToTheYearsTable()
+        Dim no = EnterRow(250000)
+        Assert.Empty(Ui.Messages)
+        Assert.Equal("250000", CStr(Sql("Select AmountPaid From " & Table & " Where AssesseeNo=" & no & " And Quarter='Q1' And DeducteeName='OVERSEAS LICENSOR'")))
+        ' The section is the nature of payment's code.
+        Assert.Equal("195", CStr(Sql("Select TDSSection From " & Table & " Where AssesseeNo=" & no)))
+        Deductor.CloseChildren()
+    End Sub
+
+    <Fact>
+    Public Sub RowWithoutAmount_GetsTheFormsMessage()
+        Dim no = EnterRow(Nothing)
+        Assert.Equal({"Please give Amount Paid or Credited before Saving the Transaction"}, Ui.Messages)
+        Assert.Equal(0L, CLng(Sql("Select Count(*) From " & Table & " Where AssesseeNo=" & no)))
         Deductor.CloseChildren()
     End Sub
 End Class
