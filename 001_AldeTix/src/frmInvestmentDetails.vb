@@ -77,7 +77,15 @@ L1:
             strQuery = "Select ID,EmployeeName,PAN,Allow10,'',OtherIncome,'', Ded80CCE,'',OtherDedChapVIA,''" & " From " & strTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " ANd ReturnType='" & lblReturnType.Text & "' And Upper(UpdationMode) IN( 'ADD','PANUPDATE') And Isnull(PAN,'') Not IN ('','PANAPPLIED','PANINVALID','PANNOTAVBL')"
         End If
         Dim dt As New DataTable
-        dt = Connect.GetTable(strQuery)
+        If blnIsMySql Then
+            ' MySQL spells SQL Server's two-argument ISNULL as IFNULL: the same list, its values as parameters.
+            Dim adp As New MySql.Data.MySqlClient.MySqlDataAdapter("Select ID,EmployeeName,PAN,Allow10,'',OtherIncome,'', Ded80CCE,'',OtherDedChapVIA,'' From " & strTable & " Where AssesseeNo=@No And ReturnType=@Type" & If(lblReturnType.Text = "Revised", " And Upper(UpdationMode) IN( 'ADD','PANUPDATE')", "") & " And IFNULL(PAN,'') Not IN ('','PANAPPLIED','PANINVALID','PANNOTAVBL')", cnTPTDSMySql)
+            adp.SelectCommand.Parameters.AddWithValue("@No", Val(lblAssesseeNo.Text))
+            adp.SelectCommand.Parameters.AddWithValue("@Type", lblReturnType.Text)
+            adp.Fill(dt)
+        Else
+            dt = Connect.GetTable(strQuery)
+        End If
         ' Clearing the rows before rebinding drops any rows left from an earlier load.
         sprDetailsSummary_Sheet1.RowCount = 0
         sprDetailsSummary_Sheet1.DataSource = dt

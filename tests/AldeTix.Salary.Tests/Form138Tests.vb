@@ -1,0 +1,64 @@
+' Form 138 (24Q) salary TDS return: a challan and a salary row typed into the grids are saved,
+' the row comes back in the transaction list; the return file (F9) is held back in the
+' unlicensed demo.
+Public Class Form138Tests
+    Private Const Table As String = "TDSForm138_SalaryTDSTransaction_2026_2027"
+
+    ' Opens Form 138 for Q1 from the client list, types a salary row and saves it (F5).
+    Private Shared Function EnterRow(pan As String, deductionDate As String) As Long
+        Dim no = Deductor.Selected()
+        Try
+            Sql("Delete From " & Table & " Where AssesseeNo=" & no)
+        Catch
+        End Try
+        Ui.Messages.Clear()
+        Ui.Run(Sub()
+                   Click(Ctl(Of Label)(DefaultForm("frmAssesseeIndex"), "lbl24Q1"))
+                   Dim f = Child("frm138_SalaryTDSComputation")
+                   Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprEntry_Sheet1")
+                   sheet.Cells(2, 1).Value = "EMPLOYEE ONE"
+                   sheet.Cells(2, 5).Value = pan
+                   sheet.Cells(0, 1).Value = deductionDate
+                   sheet.Cells(1, 1).Value = deductionDate
+                   sheet.Cells(5, 1).Value = 80000
+                   sheet.Cells(1, 3).Value = 5000
+                   sheet.Cells(2, 3).Value = 5000
+                   sheet.Cells(6, 3).Value = "Yes"
+                   Ctl(Of Button)(f, "btnF5").PerformClick()
+               End Sub)
+        Return no
+    End Function
+
+    <Fact>
+    Public Sub ChallanAndSalaryRow_AreSavedAndReloaded()
+        Dim no = EnterRow("AAAPE1234E", "30/04/2026")
+        Dim listed = Ui.Run(Function()
+                                Dim list = Field(Of FarPoint.Win.Spread.SheetView)(Child("frm138_SalaryTDSComputation"), "sprTransDetails_Sheet1")
+                                Return Enumerable.Range(0, list.RowCount).Any(Function(r) Enumerable.Range(0, list.ColumnCount).Any(Function(c) list.Cells(r, c).Text = "EMPLOYEE ONE"))
+                            End Function)
+        Sql("Delete From TDS_ComputationChallan Where AssesseeNo=" & no)
+        Dim challanID = Ui.Run(Function() Challans.Enter(Child("frm138_SalaryTDSComputation"), "192", 5000, "07/05/2026"))
+        Assert.Empty(Ui.Messages)
+        Assert.Equal(challanID, CStr(Sql("Select ChallanID From TDS_ComputationChallan Where AssesseeNo=" & no & " And FormType='138' And Quarter='Q1' And ChallanNo='12345'")))
+        Assert.Equal("80000", CStr(Sql("Select AmountPaid From " & Table & " Where AssesseeNo=" & no & " And EmployeeName='EMPLOYEE ONE'")))
+        Assert.Equal("5000", CStr(Sql("Select TotalTaxDeducted From " & Table & " Where AssesseeNo=" & no)))
+        Assert.True(listed)
+
+        Ui.Run(Sub() Ctl(Of Button)(Child("frm138_SalaryTDSComputation"), "btnF9").PerformClick())
+        Assert.Equal(1, Ui.Messages.Count)
+        Assert.StartsWith("Your License Version Expired.", Ui.Messages(0))
+        Deductor.CloseChildren()
+    End Sub
+
+    ' A row without the employee's PAN, or deducted outside the quarter, gets the form's message
+    ' and is not saved.
+    <Theory>
+    <InlineData("", "30/04/2026", "Please PAN of the Employee Not present. First make the entry of PAN in Deductee Master")>
+    <InlineData("AAAPE1234E", "30/07/2026", "Date of Deduction must be within the Quarter ")>
+    Public Sub InvalidRow_GetsTheFormsMessage(pan As String, deductionDate As String, message As String)
+        Dim no = EnterRow(pan, deductionDate)
+        Assert.Equal({message}, Ui.Messages)
+        Assert.Equal(0L, CLng(Sql("Select Count(*) From " & Table & " Where AssesseeNo=" & no)))
+        Deductor.CloseChildren()
+    End Sub
+End Class

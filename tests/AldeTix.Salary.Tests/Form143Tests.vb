@@ -1,0 +1,71 @@
+' Form 143 (27EQ) TCS return: a collectee row and a challan typed into the grids are saved, the
+' row is listed again; the return file (F9) is held back in the unlicensed demo.
+Public Class Form143Tests
+    Private Const Table As String = "TDSForm143_NonSalaryTCSTransaction_2026_2027"
+
+    <Fact>
+    Public Sub CollecteeRow_IsSavedAndReloaded()
+        Dim no = Deductor.Selected()
+        Try
+            Sql("Delete From " & Table & " Where AssesseeNo=" & no)
+        Catch
+        End Try
+        Sql("Delete From TDS_ComputationChallan Where AssesseeNo=" & no)
+        Ui.Messages.Clear()
+        Dim listed = Ui.Run(Function()
+                                Click(Ctl(Of Label)(DefaultForm("frmAssesseeIndex"), "lbl27EQ1"))
+                                Dim f = Child("frm143_NonSalaryTCS")
+                                Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprEntry_Sheet1")
+                                sheet.Cells(2, 1).Value = "BUYER ONE"
+                                sheet.Cells(4, 5).Value = "AAAPB1234B"
+                                sheet.Cells(0, 1).Value = "10/06/2026"
+                                sheet.Cells(1, 1).Value = "10/06/2026"
+                                sheet.Cells(3, 1).Value = "1068"
+                                sheet.Cells(5, 7).Value = "1068"
+                                sheet.Cells(4, 1).Value = "Y"
+                                sheet.Cells(5, 1).Value = 100000
+                                sheet.Cells(3, 3).Value = 2000
+                                sheet.Cells(0, 5).Value = 2000
+                                Ctl(Of Button)(f, "btnF5").PerformClick()
+                                Dim list = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprTransDetails_Sheet1")
+                                Return Enumerable.Range(0, list.RowCount).Any(Function(r) Enumerable.Range(0, list.ColumnCount).Any(Function(c) list.Cells(r, c).Text = "BUYER ONE"))
+                            End Function)
+        Dim challanID = Ui.Run(Function() Challans.Enter(Child("frm143_NonSalaryTCS"), "1068", 2000, "07/07/2026"))
+        Assert.Equal(challanID, CStr(Sql("Select ChallanID From TDS_ComputationChallan Where AssesseeNo=" & no & " And FormType='143' And Quarter='Q1' And ChallanNo='12345'")))
+        Assert.Equal("100000", CStr(Sql("Select AmountPaid From " & Table & " Where AssesseeNo=" & no & " And DeducteeName='BUYER ONE'")))
+        Assert.Equal("1068", CStr(Sql("Select TDSSection From " & Table & " Where AssesseeNo=" & no)))
+        Assert.True(listed, String.Join(" | ", Ui.Messages))
+
+        Ui.Messages.Clear()
+        Ui.Run(Sub() Ctl(Of Button)(Child("frm143_NonSalaryTCS"), "btnF9").PerformClick())
+        Assert.Equal(1, Ui.Messages.Count)
+        Assert.StartsWith("Your License Version Expired.", Ui.Messages(0))
+        Deductor.CloseChildren()
+    End Sub
+
+    ' Choosing the nature of payment in the grid's list takes its section code and rate and
+    ' works out the tax collected on the amount.
+    <Fact>
+    Public Sub NatureOfPayment_GivesSectionRateAndTax()
+        Deductor.Selected()
+        Ui.Messages.Clear()
+        Dim cells = Ui.Run(Function()
+                               Click(Ctl(Of Label)(DefaultForm("frmAssesseeIndex"), "lbl27EQ1"))
+                               Dim f = Child("frm143_NonSalaryTCS")
+                               Dim spread = Field(Of FarPoint.Win.Spread.FpSpread)(f, "sprEntry")
+                               Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprEntry_Sheet1")
+                               sheet.Cells(4, 5).Value = "AAAPB1234B"
+                               sheet.Cells(5, 1).Value = 100000
+                               spread.Focus()
+                               sheet.SetActiveCell(3, 1)
+                               spread.GetType().GetMethod("StartEditing", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(spread, New Object() {Nothing})
+                               Dim combo = spread.Controls.OfType(Of ComboBox)().Single()
+                               Dim items = combo.Items.Cast(Of Object)().Select(Function(i) CStr(i)).ToList()
+                               combo.SelectedIndex = items.FindIndex(Function(i) i.StartsWith("1068"))
+                               Return {sheet.Cells(5, 7).Text, CStr(Val(sheet.Cells(6, 1).Value)), CStr(Val(sheet.Cells(3, 3).Value))}
+                           End Function)
+        Assert.Equal({"1068", "2", "2000"}, cells)
+        Assert.Empty(Ui.Messages)
+        Deductor.CloseChildren()
+    End Sub
+End Class
