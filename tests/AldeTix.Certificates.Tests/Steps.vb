@@ -13,7 +13,9 @@ Public Module Steps
     ''' the certificate forms then generate from the returns the program's own forms save.
     ''' </summary>
     Public Function Selected() As Long
-        Dim no = Deductor.Selected()
+        Deductor.Selected()
+        ' The deductor the client list has selected (the forms take it from lnAssesseeNo).
+        Dim no = CLng(GlobalValue("lnAssesseeNo"))
         SetGlobal("blnETDSStandard", False)
         SetGlobal("blnETDSProfessional", False)
         SetGlobal("blnETDSCorporate", True)
