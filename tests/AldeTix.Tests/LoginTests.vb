@@ -1,6 +1,7 @@
 ' User management and login with password security on: the start (frmAssesseeIndex_Load) shows
 ' frmLoginForm until a login succeeds; the Admin logs in, makes a user in frmUserManagement, and
-' that user then logs in with its password after a wrong one is refused.
+' that user then logs in with its password after a wrong one is refused. The same file runs for
+' both programs (ObtaNex.Tests links it): each harness's Program gives the names used here.
 Public Class LoginTests
 
     ''' <summary>Shows the login dialog as the start does and types the user with each password in turn.</summary>
@@ -13,9 +14,9 @@ Public Class LoginTests
                                typing = True
                                Dim pwd = tries.Dequeue()
                                f.BeginInvoke(New MethodInvoker(Sub()
-                                                                   Ctl(Of TextBox)(f, "txtUserName").Text = user
-                                                                   Ctl(Of TextBox)(f, "txtPassword").Text = pwd
-                                                                   Ctl(Of Button)(f, "OK").PerformClick()
+                                                                   Field(Of Control)(f, "txtUserName").Text = user
+                                                                   Field(Of Control)(f, "txtPassword").Text = pwd
+                                                                   Field(Of Button)(f, "OK").PerformClick()
                                                                    typing = False
                                                                End Sub))
                                Return True
@@ -51,7 +52,7 @@ Public Class LoginTests
                        sheet.Cells(row, 2).Text = "clerk#1"
                        sheet.Cells(row, 3).Text = "Clerk"
                        sheet.Cells(row, 5).Text = "No"
-                       Ctl(Of Button)(users, "btnSaveUserDetails").PerformClick()
+                       Field(Of Button)(users, "btnSaveUserDetails").PerformClick()
                        users.Close()
                    End Sub)
             Assert.Equal("clerk#1", CStr(Sql("Select UserPassword From TDS_UserManagement Where UserName='" & user & "'")))
@@ -65,7 +66,10 @@ Public Class LoginTests
 
             ' Its level has no Application Setting permission: the settings are refused.
             Ui.Messages.Clear()
-            Ui.Run(Sub() Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "ApplicationSettingToolStripMenuItem").PerformClick())
+            Ui.Run(Sub()
+                       Dim list = DefaultForm("frmAssesseeIndex")
+                       list.GetType().GetMethod("picSetting_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(list, {list, EventArgs.Empty})
+                   End Sub)
             Assert.Equal({"You don't have permission for Application/Database Setting. Contact your Admin User of e-TDS Software"}, Ui.Messages)
         Finally
             SetGlobal("strAccessLevel", level)
