@@ -17,10 +17,8 @@ Partial Public Class MDIParent1
                 Return False
             End If
         End If
-        frm.MdiParent = Me
         If lblAssesseeNo IsNot Nothing Then lblAssesseeNo.Text = lnAssesseeNo
-        frm.Show()
-        frm.BringToFront()
+        ShowChild(frm)
         If strModulePermission = "Read Only" Then
             For Each btn In readOnlyButtons
                 btn.Enabled = False
@@ -28,6 +26,13 @@ Partial Public Class MDIParent1
         End If
         Return True
     End Function
+
+    ''' <summary>Shows a form inside the main window, in front.</summary>
+    Private Sub ShowChild(ByVal frm As Form)
+        frm.MdiParent = Me
+        frm.Show()
+        frm.BringToFront()
+    End Sub
 
     Public Sub Form27EQToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles Form27EQToolStripMenuItem.Click
         Dim obfrmForm27EQ As New frmForm27EQ
@@ -55,21 +60,15 @@ Partial Public Class MDIParent1
 
     Public Sub NSDLQuickLinksToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NSDLQuickLinksToolStripMenuItem.Click
         frmNSDLQuickLinks.lblAssesseeNo.Text = lnAssesseeNo
-        frmNSDLQuickLinks.MdiParent = Me
-        frmNSDLQuickLinks.Show()
-        frmNSDLQuickLinks.BringToFront()
+        ShowChild(frmNSDLQuickLinks)
     End Sub
 
     Public Sub TDSCPCQuickLinksToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TDSCPCQuickLinksToolStripMenuItem.Click
-        frmTDSCPCQuickLinks.MdiParent = Me
-        frmTDSCPCQuickLinks.Show()
-        frmTDSCPCQuickLinks.BringToFront()
+        ShowChild(frmTDSCPCQuickLinks)
     End Sub
 
     Public Sub ChallancumReturn26QBToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ChallancumReturn26QBToolStripMenuItem.Click
-        frmForm141.MdiParent = Me
-        frmForm141.Show()
-        frmForm141.BringToFront()
+        ShowChild(frmForm141)
     End Sub
 
     Private Sub ExitToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExitToolStripMenuItem.Click
@@ -88,9 +87,7 @@ Partial Public Class MDIParent1
     End Sub
 
     Private Sub ConsumedAndBalanceChallanReportToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ConsumedAndBalanceChallanReportToolStripMenuItem.Click
-        frmChallanReport.MdiParent = Me
-        frmChallanReport.Show()
-        frmChallanReport.BringToFront()
+        ShowChild(frmChallanReport)
     End Sub
 
     Private Sub Form27DToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles Form27DToolStripMenuItem.Click
