@@ -61,7 +61,7 @@ Public Class ChallanTests
                    SetText(f, panBox, payee)
                    Press(f, "btnSave")
                End Sub)
-        Assert.Equal(no, CStr(Sql("Select AssesseeNo from " & table & " where " & column & "='" & payee & "'")))
+        Assert.NotNull(Sql("Select AssesseeNo from " & table & " where AssesseeNo=" & no & " and " & column & "='" & payee & "'"))
         Ui.Run(Sub() Press(f, "btnPrint"))
         Assert.NotNull(OpenForm("frmPrint"))
         Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error"))

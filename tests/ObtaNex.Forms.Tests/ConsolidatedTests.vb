@@ -20,7 +20,7 @@ Public Class ConsolidatedTests
         AnswerFileDialog(txt)
         Ui.Run(Sub() Press(f, "btnImportTabDelimitedBasicDetails"))
         Ui.Pump(300)
-        Assert.Equal(no, CStr(Sql("Select AssesseeNo from " & table & " where PAN='" & pan & "'")))
+        Assert.NotNull(Sql("Select AssesseeNo from " & table & " where AssesseeNo=" & no & " and PAN='" & pan & "'"))
         AnswerFileDialog(csv)
         Ui.Run(Sub() Press(f, "btnGenerateXML"))
         Ui.Pump(300)

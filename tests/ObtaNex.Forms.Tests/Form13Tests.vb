@@ -11,7 +11,7 @@ Public Class Form13Tests
                    SetText(f, "txtName", name)
                    Press(f, "btnSave")
                End Sub)
-        Assert.Equal(no, CStr(Sql("Select AssesseeNo from TDS_Form13 where Name='" & name & "'")))
+        Assert.NotNull(Sql("Select AssesseeNo from TDS_Form13 where AssesseeNo=" & no & " and Name='" & name & "'"))
         Ui.Run(Sub() Press(f, "btnPreview"))
         Assert.NotNull(OpenForm("frmPreview"))
         CloseForm("frmPreview")

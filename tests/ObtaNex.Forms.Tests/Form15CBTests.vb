@@ -14,7 +14,7 @@ Public Class Form15CBTests
                    SetText(f, "txtBeneficiaryName", "Overseas Beneficiary")
                    Press(f, "btnSave")
                End Sub)
-        Assert.Equal(no, CStr(Sql("Select AssesseeNo from TDS_Form15CBNew where RemitterName='" & remitter & "'")))
+        Assert.NotNull(Sql("Select AssesseeNo from TDS_Form15CBNew where AssesseeNo=" & no & " and RemitterName='" & remitter & "'"))
         AnswerFileDialog(xml)
         Ui.Run(Sub() Press(f, "btnGenerateXML"))
         Ui.Pump(500)

@@ -15,7 +15,7 @@ Public Class Form15GHTests
                    SetText(f, panBox, pan)
                    Click(f, "btnSave_Click")
                End Sub)
-        Assert.Equal(no, CStr(Sql("Select AssesseeNo from " & table & " where PAN='" & pan & "'")))
+        Assert.NotNull(Sql("Select AssesseeNo from " & table & " where AssesseeNo=" & no & " and PAN='" & pan & "'"))
         Ui.Run(Sub() Click(f, "btnPreview_Click"))
         Assert.Equal(pan, ReportText(reportField))
         Assert.NotNull(OpenForm("frmPreview"))

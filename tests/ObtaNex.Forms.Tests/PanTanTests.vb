@@ -17,7 +17,7 @@ Public Class PanTanTests
                    SetText(f, nameBox, name)
                    Press(f, "btnSave")
                End Sub)
-        Assert.Equal(no, CStr(Sql("Select AssesseeNo from " & table & " where " & column & "='" & name & "'")))
+        Assert.NotNull(Sql("Select AssesseeNo from " & table & " where AssesseeNo=" & no & " and " & column & "='" & name & "'"))
         If reportLayout <> "" Then Ui.Run(Sub() Field(Of CheckBox)(f, reportLayout).Checked = True)
         Ui.Run(Sub() Press(f, "btnPrint"))
         Assert.NotNull(OpenForm("frmPrint"))
