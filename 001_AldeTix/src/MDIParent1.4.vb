@@ -367,6 +367,8 @@ Private Sub KnowYourJurisdictionalAOToolStripMenuItem7_Click(ByVal sender As Obj
         ' year also fails, so the message below covers both an empty selection and any year before
         ' 2026-2027.
         If frmAssesseeIndex.cboFY.Text >= "2026-2027" Then
+        ' Made an MDI child before it is shown (its Load does it too late for Mono).
+        frmform121_15G_15G.MdiParent = Me
         If blnEnablePasswordSecurity = True And strAccessLevel <> "Admin" Then
             Dim strModulePermission As String = ""
             strModulePermission = GetModulePermission("Other TDS Form")

@@ -23,10 +23,6 @@ Public Module Steps
         If Ui.DialogHandler Is Nothing Then Globalization.CultureInfo.DefaultThreadCurrentCulture = New Globalization.CultureInfo("en-IN")
         Program.Start()
         If assessee IsNot Nothing Then Return assessee
-        ' The test host unloads this domain when the run ends: the UI thread's message loop is
-        ' ended first, or the unload waits on that thread for ever (it is painting the open main
-        ' window when the abort comes).
-        AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() Ui.Run(Sub() Application.ExitThread(), 30)
         ' The program reads its art beside the running exe (here the test host's folder), as it
         ' does its settings.
         For Each art In {"Tick2.png", Path.Combine("ITR", "ITR1_2015.pdf"), Path.Combine("ITR", "ITR1_2016.pdf")}

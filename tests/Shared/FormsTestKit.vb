@@ -34,6 +34,9 @@ Public Module Ui
         th.IsBackground = True
         th.Start()
         ready.WaitOne()
+        ' The test host unloads the domain when the run ends: the UI thread's message loop is ended
+        ' first, or the unload waits on that thread for ever (it may be painting an open window).
+        AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() Run(Sub() Application.ExitThread(), 30)
     End Sub
 
     ''' <summary>Runs the action on the UI thread and waits for it; its exception is thrown here.</summary>
