@@ -138,6 +138,8 @@ Partial Public Class frmAssesseeIndex
             cboPRState.SelectedIndex = -1
         End If
     End Sub
+    ' The form and quarter whose challans CheckTDSDataExist looks for.
+    Private strStatusForm, strStatusQuarter As String
     ''' <summary>
     ''' Sets a marker on each Original and Revised label for Forms 24Q, 26Q, 27Q and 27EQ, for each
     ''' quarter of the financial year in cboFY. It then checks the monthly 24G statements. A label
@@ -150,9 +152,8 @@ Partial Public Class frmAssesseeIndex
         On Error GoTo PROC_ERR
 
         Dim strTableName As String
-        ' Challan tables are named per form, per year and per quarter. Dashes in the year text
-        ' become underscores. For example, year text "A-B" gives TDS_Form24QChallan_A_B_Q1.
-        strTableName = "TDS_Form24QChallan_" & cboFY.Text.Replace("-", "_") & "_Q1"
+        ' The returns keep their challans in TDS_ComputationChallan, by form, year and quarter.
+        strTableName = "TDS_ComputationChallan" : strStatusForm = "24Q" : strStatusQuarter = "Q1"
         ' There are three checks: the table exists, the assessee has any row, then rows per return
         ' type. The first two let both markers be cleared together without querying by return
         ' type.
@@ -179,7 +180,7 @@ Partial Public Class frmAssesseeIndex
             lbl24Q1R.Text = ""
         End If
 
-        strTableName = "TDS_Form24QChallan_" & cboFY.Text.Replace("-", "_") & "_Q2"
+        strTableName = "TDS_ComputationChallan" : strStatusForm = "24Q" : strStatusQuarter = "Q2"
         If CheckTableExist(strTableName) Then
             If CheckTDSDataExist(strTableName, "") Then
                 If CheckTDSDataExist(strTableName, "Original") = True Then
@@ -201,7 +202,7 @@ Partial Public Class frmAssesseeIndex
             lbl24Q2R.Text = ""
         End If
 
-        strTableName = "TDS_Form24QChallan_" & cboFY.Text.Replace("-", "_") & "_Q3"
+        strTableName = "TDS_ComputationChallan" : strStatusForm = "24Q" : strStatusQuarter = "Q3"
         If CheckTableExist(strTableName) Then
             If CheckTDSDataExist(strTableName, "") Then
                 If CheckTDSDataExist(strTableName, "Original") = True Then
@@ -223,7 +224,7 @@ Partial Public Class frmAssesseeIndex
             lbl24Q3R.Text = ""
         End If
 
-        strTableName = "TDS_Form24QChallan_" & cboFY.Text.Replace("-", "_") & "_Q4"
+        strTableName = "TDS_ComputationChallan" : strStatusForm = "24Q" : strStatusQuarter = "Q4"
         If CheckTableExist(strTableName) Then
             If CheckTDSDataExist(strTableName, "") Then
                 If CheckTDSDataExist(strTableName, "Original") = True Then
@@ -245,7 +246,7 @@ Partial Public Class frmAssesseeIndex
             lbl24Q4R.Text = ""
         End If
 
-        strTableName = "TDS_Form26QChallan_" & cboFY.Text.Replace("-", "_") & "_Q1"
+        strTableName = "TDS_ComputationChallan" : strStatusForm = "26Q" : strStatusQuarter = "Q1"
         If CheckTableExist(strTableName) Then
             If CheckTDSDataExist(strTableName, "") Then
                 If CheckTDSDataExist(strTableName, "Original") = True Then
@@ -267,7 +268,7 @@ Partial Public Class frmAssesseeIndex
             lbl26Q1R.Text = ""
         End If
 
-        strTableName = "TDS_Form26QChallan_" & cboFY.Text.Replace("-", "_") & "_Q2"
+        strTableName = "TDS_ComputationChallan" : strStatusForm = "26Q" : strStatusQuarter = "Q2"
         If CheckTableExist(strTableName) Then
             If CheckTDSDataExist(strTableName, "") Then
                 If CheckTDSDataExist(strTableName, "Original") = True Then
@@ -288,7 +289,7 @@ Partial Public Class frmAssesseeIndex
             lbl26Q2.Text = ""
             lbl26Q2R.Text = ""
         End If
-        strTableName = "TDS_Form26QChallan_" & cboFY.Text.Replace("-", "_") & "_Q3"
+        strTableName = "TDS_ComputationChallan" : strStatusForm = "26Q" : strStatusQuarter = "Q3"
         If CheckTableExist(strTableName) Then
             If CheckTDSDataExist(strTableName, "") Then
                 If CheckTDSDataExist(strTableName, "Original") = True Then
@@ -310,7 +311,7 @@ Partial Public Class frmAssesseeIndex
             lbl26Q3R.Text = ""
         End If
 
-        strTableName = "TDS_Form26QChallan_" & cboFY.Text.Replace("-", "_") & "_Q4"
+        strTableName = "TDS_ComputationChallan" : strStatusForm = "26Q" : strStatusQuarter = "Q4"
         If CheckTableExist(strTableName) Then
             If CheckTDSDataExist(strTableName, "") Then
                 If CheckTDSDataExist(strTableName, "Original") = True Then
@@ -331,7 +332,7 @@ Partial Public Class frmAssesseeIndex
             lbl26Q4.Text = ""
             lbl26Q4R.Text = ""
         End If
-        strTableName = "TDS_Form27QChallan_" & cboFY.Text.Replace("-", "_") & "_Q1"
+        strTableName = "TDS_ComputationChallan" : strStatusForm = "27Q" : strStatusQuarter = "Q1"
         If CheckTableExist(strTableName) Then
             If CheckTDSDataExist(strTableName, "") Then
                 If CheckTDSDataExist(strTableName, "Original") = True Then
@@ -352,7 +353,7 @@ Partial Public Class frmAssesseeIndex
             lbl27Q1.Text = ""
             lbl27Q1R.Text = ""
         End If
-        strTableName = "TDS_Form27QChallan_" & cboFY.Text.Replace("-", "_") & "_Q2"
+        strTableName = "TDS_ComputationChallan" : strStatusForm = "27Q" : strStatusQuarter = "Q2"
         If CheckTableExist(strTableName) Then
             If CheckTDSDataExist(strTableName, "") Then
                 If CheckTDSDataExist(strTableName, "Original") = True Then
@@ -373,7 +374,7 @@ Partial Public Class frmAssesseeIndex
             lbl27Q2.Text = ""
             lbl27Q2R.Text = ""
         End If
-        strTableName = "TDS_Form27QChallan_" & cboFY.Text.Replace("-", "_") & "_Q3"
+        strTableName = "TDS_ComputationChallan" : strStatusForm = "27Q" : strStatusQuarter = "Q3"
         If CheckTableExist(strTableName) Then
             If CheckTDSDataExist(strTableName, "") Then
                 If CheckTDSDataExist(strTableName, "Original") = True Then
@@ -394,7 +395,7 @@ Partial Public Class frmAssesseeIndex
             lbl27Q3.Text = ""
             lbl27Q3R.Text = ""
         End If
-        strTableName = "TDS_Form27QChallan_" & cboFY.Text.Replace("-", "_") & "_Q4"
+        strTableName = "TDS_ComputationChallan" : strStatusForm = "27Q" : strStatusQuarter = "Q4"
         If CheckTableExist(strTableName) Then
             If CheckTDSDataExist(strTableName, "") Then
                 If CheckTDSDataExist(strTableName, "Original") = True Then
@@ -415,7 +416,7 @@ Partial Public Class frmAssesseeIndex
             lbl27Q4.Text = ""
             lbl27Q4R.Text = ""
         End If
-        strTableName = "TDS_Form27EQChallan_" & cboFY.Text.Replace("-", "_") & "_Q1"
+        strTableName = "TDS_ComputationChallan" : strStatusForm = "27EQ" : strStatusQuarter = "Q1"
         If CheckTableExist(strTableName) Then
             If CheckTDSDataExist(strTableName, "") Then
                 If CheckTDSDataExist(strTableName, "Original") = True Then
@@ -436,7 +437,7 @@ Partial Public Class frmAssesseeIndex
             lbl27EQ1.Text = ""
             lbl27EQ1R.Text = ""
         End If
-        strTableName = "TDS_Form27EQChallan_" & cboFY.Text.Replace("-", "_") & "_Q2"
+        strTableName = "TDS_ComputationChallan" : strStatusForm = "27EQ" : strStatusQuarter = "Q2"
         If CheckTableExist(strTableName) Then
             If CheckTDSDataExist(strTableName, "") Then
                 If CheckTDSDataExist(strTableName, "Original") = True Then
@@ -457,7 +458,7 @@ Partial Public Class frmAssesseeIndex
             lbl27EQ2.Text = ""
             lbl27EQ2R.Text = ""
         End If
-        strTableName = "TDS_Form27EQChallan_" & cboFY.Text.Replace("-", "_") & "_Q3"
+        strTableName = "TDS_ComputationChallan" : strStatusForm = "27EQ" : strStatusQuarter = "Q3"
         If CheckTableExist(strTableName) Then
             If CheckTDSDataExist(strTableName, "") Then
                 If CheckTDSDataExist(strTableName, "Original") = True Then
@@ -478,7 +479,7 @@ Partial Public Class frmAssesseeIndex
             lbl27EQ3.Text = ""
             lbl27EQ3R.Text = ""
         End If
-        strTableName = "TDS_Form27EQChallan_" & cboFY.Text.Replace("-", "_") & "_Q4"
+        strTableName = "TDS_ComputationChallan" : strStatusForm = "27EQ" : strStatusQuarter = "Q4"
         If CheckTableExist(strTableName) Then
             If CheckTDSDataExist(strTableName, "") Then
                 If CheckTDSDataExist(strTableName, "Original") = True Then
@@ -652,7 +653,8 @@ PROC_ERR:
         Resume PROC_EXIT
     End Sub
     ''' <summary>
-    ''' Returns True when the challan table has at least one row for the selected assessee. An empty
+    ''' Returns True when the challan table has at least one row for the selected assessee, of the
+    ''' form and quarter in strStatusForm and strStatusQuarter and the year in cboFY. An empty
     ''' strReturnType drops the ReturnType filter. On error, or with no selection, it returns False,
     ''' the default value of a Boolean function.
     ''' </summary>
@@ -665,15 +667,16 @@ PROC_ERR:
         Dim strSql As String
         Dim objitem As ListViewItem
         objitem = lstList.SelectedItems(0)
+        Dim strChallanOf As String = " And FormType=" & SqlText(strStatusForm) & " And FY=" & SqlText(cboFY.Text) & " And Quarter=" & SqlText(strStatusQuarter)
         If strReturnType = "" Then
             ' The third column of the selected list row (SubItems index 2) is used as the assessee
             ' number in both queries.
-            strSql = "Select ID From " & SqlName(strTableName) & " Where AssesseeNo=" & SqlText(objitem.SubItems(2).Text.ToString) & "  Order By ID"
+            strSql = "Select ChallanID From " & SqlName(strTableName) & " Where AssesseeNo=" & SqlText(objitem.SubItems(2).Text.ToString) & strChallanOf & "  Order By ChallanID"
         Else
-            strSql = "Select ID From " & SqlName(strTableName) & " Where AssesseeNo=" & SqlText(objitem.SubItems(2).Text.ToString) & " And ReturnType=" & SqlText(strReturnType) & " Order By ID"
+            strSql = "Select ChallanID From " & SqlName(strTableName) & " Where AssesseeNo=" & SqlText(objitem.SubItems(2).Text.ToString) & strChallanOf & " And ReturnType=" & SqlText(strReturnType) & " Order By ChallanID"
         End If
         ' Only the first value returned matters. Any non-empty result counts as data, so Order By
-        ' ID does not change the outcome.
+        ' ChallanID does not change the outcome.
         If Connect.Getsqlvalue(strSql, Nothing).ToString <> "" Then
             Return True
         End If

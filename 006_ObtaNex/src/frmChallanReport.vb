@@ -69,37 +69,38 @@ ORDER BY C.DateOfDeposit"
         End If
 
         If cboForm.Text = "26Q" Then
-            strTable26QChallan = "TDS_Form26QChallan_" & strSearch & "_" & cboQuater.Text
-            strTable26QTDS = "TDS_Form26QTDS_" & strSearch & "_" & cboQuater.Text
+            strTable26QChallan = "TDS_ComputationChallan"
+            strTable26QTDS = "TDS_NonSalaryTDSTransaction_" & cboTY.Text
 
             If CheckTableExist(strTable26QChallan) = True And CheckTableExist(strTable26QTDS) = True Then
-                ' For 26Q only the TDS column counts toward the balance, and deductions link to
-                ' the challan by ChallanRowNo.
+                ' For 26Q only the TDS column counts toward the balance, and the quarter's
+                ' deductions link to the challan by TagedChallanID.
                 strSqll = "SELECT 
-    C.SrNo, 
+    C.ChallanID, 
     C.TDS, 
     C.Interest, 
     C.Fees, 
     C.Other, 
     C.TotalTaxDeposited AS ChallanAmount, 
-    C.ModeOfDeposit, 
-    C.BankBranchCodeReceiptNo AS BSRCode, 
-    C.ChallanDDOSNo AS ChallanNo, 
-    C.DateOfChallan, 
+    C.ModeOfDeposite, 
+    C.BSRCode, 
+    C.ChallanNo, 
+    C.DateOfDeposit, 
     C.MinorHead, 
     COALESCE(T.UtilizedAmount,0) AS UtilizedAmount, 
     C.TDS - COALESCE(T.UtilizedAmount,0) AS BalanceAmount
 FROM " & strTable26QChallan & " C
 LEFT JOIN (
-   SELECT ChallanRowNo, 
-          SUM(TotalTaxDeposited) AS UtilizedAmount
-   FROM " & strTable26QTDS & "
-  WHERE AssesseeNo = " & lnAssesseeNo & "
+   SELECT TagedChallanID, 
+          SUM(TotalTDS) AS UtilizedAmount
+   FROM " & If(blnIsMySql, "`" & strTable26QTDS & "`", "[" & strTable26QTDS & "]") & "
+  WHERE AssesseeNo = " & lnAssesseeNo & " AND Quarter = '" & cboQuater.Text & "'
     AND ReturnType = '" & strReturnType & "'
-   GROUP BY ChallanRowNo
-) T ON C.SrNo = T.ChallanRowNo
+   GROUP BY TagedChallanID
+) T ON C.ChallanID = T.TagedChallanID
 WHERE C.AssesseeNo = " & lnAssesseeNo & "  AND C.ReturnType = '" & strReturnType & "'
- ORDER BY C.DateOfChallan"
+ AND C.FormType = '26Q' AND C.FY = '" & cboTY.Text & "' AND C.Quarter = '" & cboQuater.Text & "'
+ ORDER BY C.DateOfDeposit"
             Else
                 ShowErrorMessage("Form 26Q Table not found for selected quater.")
             End If

@@ -6,9 +6,9 @@ Partial Public Class frmETDSReport
 
 #Region "Summary Reports"
     ''' <summary>
-    ''' Rebuilds TDS_TDSSummary for the current assessee from the quarterly 24Q, 26Q, 27Q and 27EQ
-    ''' tables of the year chosen in frmAssesseeIndex. It then lists those rows in sprReport with
-    ''' one grey subtotal row per PAN.
+    ''' Rebuilds TDS_TDSSummary for the current assessee from the 24Q, 26Q, 27Q and 27EQ quarters
+    ''' saved in the year tables of the year chosen in frmAssesseeIndex. It then lists those rows
+    ''' in sprReport with one grey subtotal row per PAN.
     ''' </summary>
     Private Sub NormalTDSSummaryReport()
         Dim strSql As String
@@ -53,9 +53,9 @@ Partial Public Class frmETDSReport
         ElseIf sprStatus_Sheet1.Cells(0, 2).Value = True Then
             strStatus = "Original"
         End If
-        ' Hyphens in the year text become underscores in the table name, so a year "AAAA-BB" reads
-        ' TDS_Form24QTDS_AAAA_BB_Q1. Each form and quarter has its own table.
-        tblName = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
+        ' Each form keeps one table per year (the year text as it stands, hyphen and all), the
+        ' quarter in its Quarter column.
+        tblName = "TDS_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text
         ' VB's And does not short-circuit, so CheckTableExist runs even when no status is ticked.
         ' A quarter whose table does not exist is skipped rather than raising an error.
         If strStatus <> "" And CheckTableExist(tblName) = True Then
@@ -68,16 +68,16 @@ Partial Public Class frmETDSReport
                 ' puts under one PAN. The Order By here does not fix the order in which rows are
                 ' read back; the final select sorts on its own.
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, PAN, EmployeeName,'Q1',ReturnType,SectionCode as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '24Q'" & _
-                " From " & tblName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "'" & _
+                " Select AssesseeNo, PAN, EmployeeName,'Q1',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '24Q'" & _
+                " From [" & tblName & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And ReturnType='" & strStatus & "'" & _
                 " And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " & _
-                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode"
+                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection"
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, PAN, EmployeeName,'Q1',ReturnType,SectionCode as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '24Q'" & _
-                " From " & tblName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "'" & _
+                " Select AssesseeNo, PAN, EmployeeName,'Q1',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '24Q'" & _
+                " From `" & tblName & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And ReturnType='" & strStatus & "'" & _
                 " And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
-                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode"
+                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection"
             End If
             ' The insert runs once per selected quarter. A failure jumps to Err_Handler, and the
             ' remaining forms and quarters are not added.
@@ -87,7 +87,7 @@ Partial Public Class frmETDSReport
 
         'For 24Q - Q2
         strStatus = ""
-        tblName = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
+        tblName = "TDS_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text
         If sprStatus_Sheet1.Cells(1, 3).Value = True Then
             strStatus = "Revised"
         ElseIf sprStatus_Sheet1.Cells(0, 3).Value = True Then
@@ -96,26 +96,26 @@ Partial Public Class frmETDSReport
         If strStatus <> "" And CheckTableExist(tblName) = True Then
             If blnIsMySql = False Then
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, PAN, EmployeeName,'Q2',ReturnType,SectionCode as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted , '24Q'" & _
-                " From " & tblName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "'" & _
+                " Select AssesseeNo, PAN, EmployeeName,'Q2',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted , '24Q'" & _
+                " From [" & tblName & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & strStatus & "'" & _
                 " And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " & _
-                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode"
+                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection"
                 ' Here RunSql sits inside each branch rather than after the If, which gives the
                 ' same single execution.
                 RunSql(strSql)
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, PAN, EmployeeName,'Q2',ReturnType,SectionCode as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted , '24Q'" & _
-                " From " & tblName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "'" & _
+                " Select AssesseeNo, PAN, EmployeeName,'Q2',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted , '24Q'" & _
+                " From `" & tblName & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & strStatus & "'" & _
                 " And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
-                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode"
+                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection"
                 RunSql(strSql)
             End If
         End If
 
         'For 24Q - Q3
         strStatus = ""
-        tblName = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
+        tblName = "TDS_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text
         If sprStatus_Sheet1.Cells(1, 4).Value = True Then
             strStatus = "Revised"
         ElseIf sprStatus_Sheet1.Cells(0, 4).Value = True Then
@@ -124,23 +124,23 @@ Partial Public Class frmETDSReport
         If strStatus <> "" And CheckTableExist(tblName) = True Then
             If blnIsMySql = False Then
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, PAN, EmployeeName,'Q3',ReturnType,SectionCode as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '24Q'" & _
-                " From " & tblName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "'" & _
+                " Select AssesseeNo, PAN, EmployeeName,'Q3',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '24Q'" & _
+                " From [" & tblName & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & strStatus & "'" & _
                 " And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " & _
-                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode"
+                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection"
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, PAN, EmployeeName,'Q3',ReturnType,SectionCode as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '24Q'" & _
-                " From " & tblName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "'" & _
+                " Select AssesseeNo, PAN, EmployeeName,'Q3',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '24Q'" & _
+                " From `" & tblName & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & strStatus & "'" & _
                 " And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
-                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode"
+                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection"
             End If
             RunSql(strSql)
         End If
 
         'For 24Q - Q4
         strStatus = ""
-        tblName = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
+        tblName = "TDS_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text
         If sprStatus_Sheet1.Cells(1, 5).Value = True Then
             strStatus = "Revised"
         ElseIf sprStatus_Sheet1.Cells(0, 5).Value = True Then
@@ -149,23 +149,23 @@ Partial Public Class frmETDSReport
         If strStatus <> "" And CheckTableExist(tblName) = True Then
             If blnIsMySql = False Then
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, PAN, EmployeeName,'Q4',ReturnType,SectionCode as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '24Q'" & _
-                " From " & tblName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "'" & _
+                " Select AssesseeNo, PAN, EmployeeName,'Q4',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '24Q'" & _
+                " From [" & tblName & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & strStatus & "'" & _
                 " And isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " & _
-                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode"
+                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection"
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, PAN, EmployeeName,'Q4',ReturnType,SectionCode as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '24Q'" & _
-                " From " & tblName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "'" & _
+                " Select AssesseeNo, PAN, EmployeeName,'Q4',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '24Q'" & _
+                " From `" & tblName & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & strStatus & "'" & _
                 " And ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
-                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode"
+                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection"
             End If
             RunSql(strSql)
         End If
 
         'For 26Q - Q1
         strStatus = ""
-        tblName = "TDS_Form26QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
+        tblName = "TDS_NonSalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text
         If sprStatus_Sheet1.Cells(3, 2).Value = True Then
             strStatus = "Revised"
         ElseIf sprStatus_Sheet1.Cells(2, 2).Value = True Then
@@ -173,27 +173,25 @@ Partial Public Class frmETDSReport
         End If
         If strStatus <> "" And CheckTableExist(tblName) = True Then
             If blnIsMySql = False Then
-                ' These tables spell their columns DudecteePAN and DudecteeName, and the insert
-                ' maps them onto PAN and DeducteeName. AmountOfPayment and TotalTaxDeducted take
-                ' the place of the 24Q amount columns.
+                ' The section is kept in TDSSection and the tax in TotalTDS, as for 24Q.
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q1',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '26Q'" & _
-                " From " & tblName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "'" & _
-                " And Isnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " & _
-                " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                " Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '26Q'" & _
+                " From [" & tblName & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And ReturnType='" & strStatus & "'" & _
+                " And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " & _
+                " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q1',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '26Q'" & _
-                " From " & tblName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "'" & _
-                " And Ifnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
-                " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                " Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '26Q'" & _
+                " From `" & tblName & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And ReturnType='" & strStatus & "'" & _
+                " And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
+                " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
             End If
             RunSql(strSql)
         End If
 
         'For 26Q - Q2
         strStatus = ""
-        tblName = "TDS_Form26QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
+        tblName = "TDS_NonSalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text
         If sprStatus_Sheet1.Cells(3, 3).Value = True Then
             strStatus = "Revised"
         ElseIf sprStatus_Sheet1.Cells(2, 3).Value = True Then
@@ -202,24 +200,24 @@ Partial Public Class frmETDSReport
         If strStatus <> "" And CheckTableExist(tblName) = True Then
             If blnIsMySql = False Then
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q2',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '26Q'" & _
-                " From " & tblName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "'" & _
-                " And Isnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                " Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '26Q'" & _
+                " From [" & tblName & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & strStatus & "'" & _
+                " And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q2',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '26Q'" & _
-                " From " & tblName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "'" & _
-                " And IFNULL(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And IFNULL(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                " Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '26Q'" & _
+                " From `" & tblName & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & strStatus & "'" & _
+                " And IFNULL(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And IFNULL(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             End If
         End If
 
         'For 26Q - Q3
         strStatus = ""
-        tblName = "TDS_Form26QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
+        tblName = "TDS_NonSalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text
         If sprStatus_Sheet1.Cells(3, 4).Value = True Then
             strStatus = "Revised"
         ElseIf sprStatus_Sheet1.Cells(2, 4).Value = True Then
@@ -228,23 +226,23 @@ Partial Public Class frmETDSReport
         If strStatus <> "" And CheckTableExist(tblName) = True Then
             If blnIsMySql = False Then
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q3',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '26Q'" & _
-                " From " & tblName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "'" & _
-                " And Isnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                " Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '26Q'" & _
+                " From [" & tblName & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & strStatus & "'" & _
+                " And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q3',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '26Q'" & _
-                " From " & tblName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "'" & _
-                " And Ifnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                " Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '26Q'" & _
+                " From `" & tblName & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & strStatus & "'" & _
+                " And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
             End If
             RunSql(strSql)
         End If
 
         'For 26Q - Q4
         strStatus = ""
-        tblName = "TDS_Form26QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
+        tblName = "TDS_NonSalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text
         If sprStatus_Sheet1.Cells(3, 5).Value = True Then
             strStatus = "Revised"
         ElseIf sprStatus_Sheet1.Cells(2, 5).Value = True Then
@@ -253,23 +251,23 @@ Partial Public Class frmETDSReport
         If strStatus <> "" And CheckTableExist(tblName) = True Then
             If blnIsMySql = False Then
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q4',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '26Q'" & _
-                " From " & tblName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "'" & _
-                " And Isnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                " Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '26Q'" & _
+                " From [" & tblName & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & strStatus & "'" & _
+                " And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q4',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '26Q'" & _
-                " From " & tblName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "'" & _
-                " And Ifnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                " Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '26Q'" & _
+                " From `" & tblName & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & strStatus & "'" & _
+                " And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
             End If
             RunSql(strSql)
         End If
 
         'For 27Q - Q1
         strStatus = ""
-        tblName = "TDS_Form27QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
+        tblName = "TDS_NonResidentTDSTransaction_" & frmAssesseeIndex.cboFY.Text
         If sprStatus_Sheet1.Cells(5, 2).Value = True Then
             strStatus = "Revised"
         ElseIf sprStatus_Sheet1.Cells(4, 2).Value = True Then
@@ -278,23 +276,23 @@ Partial Public Class frmETDSReport
         If strStatus <> "" And CheckTableExist(tblName) = True Then
             If blnIsMySql = False Then
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q1',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '27Q'" & _
-                " From " & tblName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "'" & _
-                " And Isnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                " Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27Q'" & _
+                " From [" & tblName & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And ReturnType='" & strStatus & "'" & _
+                " And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q1',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '27Q'" & _
-                " From " & tblName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "'" & _
-                " And Ifnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                " Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27Q'" & _
+                " From `" & tblName & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And ReturnType='" & strStatus & "'" & _
+                " And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
             End If
             RunSql(strSql)
         End If
 
         'For 27Q - Q2
         strStatus = ""
-        tblName = "TDS_Form27QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
+        tblName = "TDS_NonResidentTDSTransaction_" & frmAssesseeIndex.cboFY.Text
         If sprStatus_Sheet1.Cells(5, 3).Value = True Then
             strStatus = "Revised"
         ElseIf sprStatus_Sheet1.Cells(4, 3).Value = True Then
@@ -303,24 +301,24 @@ Partial Public Class frmETDSReport
         If strStatus <> "" And CheckTableExist(tblName) = True Then
             If blnIsMySql = False Then
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q2',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '27Q'" & _
-                " From " & tblName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "'" & _
-                " And Isnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                " Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27Q'" & _
+                " From [" & tblName & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & strStatus & "'" & _
+                " And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q2',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '27Q'" & _
-                " From " & tblName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "'" & _
-                " And Ifnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                " Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27Q'" & _
+                " From `" & tblName & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & strStatus & "'" & _
+                " And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             End If
         End If
 
         'For 27Q - Q3
         strStatus = ""
-        tblName = "TDS_Form27QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
+        tblName = "TDS_NonResidentTDSTransaction_" & frmAssesseeIndex.cboFY.Text
         If sprStatus_Sheet1.Cells(5, 4).Value = True Then
             strStatus = "Revised"
         ElseIf sprStatus_Sheet1.Cells(4, 4).Value = True Then
@@ -329,23 +327,23 @@ Partial Public Class frmETDSReport
         If strStatus <> "" And CheckTableExist(tblName) = True Then
             If blnIsMySql = False Then
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q3',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '27Q'" & _
-                " From " & tblName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "'" & _
-                " And Isnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And isnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                " Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27Q'" & _
+                " From [" & tblName & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & strStatus & "'" & _
+                " And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And isnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q3',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '27Q'" & _
-                " From " & tblName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "'" & _
-                " And Ifnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And ifnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                " Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27Q'" & _
+                " From `" & tblName & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & strStatus & "'" & _
+                " And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And ifnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
             End If
             RunSql(strSql)
         End If
 
         'For 27Q - Q4
         strStatus = ""
-        tblName = "TDS_Form27QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
+        tblName = "TDS_NonResidentTDSTransaction_" & frmAssesseeIndex.cboFY.Text
         If sprStatus_Sheet1.Cells(5, 5).Value = True Then
             strStatus = "Revised"
         ElseIf sprStatus_Sheet1.Cells(4, 5).Value = True Then
@@ -354,16 +352,16 @@ Partial Public Class frmETDSReport
         If strStatus <> "" And CheckTableExist(tblName) = True Then
             If blnIsMySql = False Then
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q4',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '27Q'" & _
-                " From " & tblName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "'" & _
-                " And Isnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                " Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27Q'" & _
+                " From [" & tblName & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & strStatus & "'" & _
+                " And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q4',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '27Q'" & _
-                " From " & tblName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "'" & _
-                " And Ifnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                " Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27Q'" & _
+                " From `" & tblName & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & strStatus & "'" & _
+                " And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
             End If
             RunSql(strSql)
         End If
@@ -371,7 +369,7 @@ Partial Public Class frmETDSReport
 
         'For 27EQ - Q1
         strStatus = ""
-        tblName = "TDS_Form27EQTCS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
+        tblName = "TDS_NonSalaryTCSTransaction_" & frmAssesseeIndex.cboFY.Text
         If sprStatus_Sheet1.Cells(7, 2).Value = True Then
             strStatus = "Revised"
         ElseIf sprStatus_Sheet1.Cells(6, 2).Value = True Then
@@ -379,27 +377,27 @@ Partial Public Class frmETDSReport
         End If
         If strStatus <> "" And CheckTableExist(tblName) = True Then
             If blnIsMySql = False Then
-                ' For 27EQ, CollectionCode is stored in SectionCode and TotalTaxCollected in
+                ' For 27EQ, the collection code is stored in SectionCode and the tax collected in
                 ' TotalTDSDeducted. That column therefore holds tax collected for these rows and
                 ' tax deducted for all the others.
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, PartyPAN, PartyName,'Q1',ReturnType,CollectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '27EQ'" & _
-                " From " & tblName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And  ReturnType='" & strStatus & "'" & _
-                " And Isnull(PartyPAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode"
+                " Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27EQ'" & _
+                " From [" & tblName & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And  ReturnType='" & strStatus & "'" & _
+                " And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, PartyPAN, PartyName,'Q1',ReturnType,CollectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '27EQ'" & _
-                " From " & tblName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And  ReturnType='" & strStatus & "'" & _
-                " And Ifnull(PartyPAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode"
+                " Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27EQ'" & _
+                " From `" & tblName & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And  ReturnType='" & strStatus & "'" & _
+                " And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
             End If
             RunSql(strSql)
         End If
 
         'For 27EQ - Q2
         strStatus = ""
-        tblName = "TDS_Form27EQTCS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
+        tblName = "TDS_NonSalaryTCSTransaction_" & frmAssesseeIndex.cboFY.Text
         If sprStatus_Sheet1.Cells(7, 3).Value = True Then
             strStatus = "Revised"
         ElseIf sprStatus_Sheet1.Cells(6, 3).Value = True Then
@@ -408,24 +406,24 @@ Partial Public Class frmETDSReport
         If strStatus <> "" And CheckTableExist(tblName) = True Then
             If blnIsMySql = False Then
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, PartyPAN, PartyName,'Q2',ReturnType,CollectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '27EQ'" & _
-                " From " & tblName & "  Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "'" & _
-                " And Isnull(PartyPAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode"
+                " Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27EQ'" & _
+                " From " & tblName & "  Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & strStatus & "'" & _
+                " And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, PartyPAN, PartyName,'Q2',ReturnType,CollectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '27EQ'" & _
-                " From " & tblName & "  Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "'" & _
-                " And Ifnull(PartyPAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode"
+                " Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27EQ'" & _
+                " From " & tblName & "  Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & strStatus & "'" & _
+                " And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             End If
         End If
 
         'For 27EQ - Q3
         strStatus = ""
-        tblName = "TDS_Form27EQTCS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
+        tblName = "TDS_NonSalaryTCSTransaction_" & frmAssesseeIndex.cboFY.Text
         If sprStatus_Sheet1.Cells(7, 4).Value = True Then
             strStatus = "Revised"
         ElseIf sprStatus_Sheet1.Cells(6, 4).Value = True Then
@@ -434,23 +432,23 @@ Partial Public Class frmETDSReport
         If strStatus <> "" And CheckTableExist(tblName) = True Then
             If blnIsMySql = False Then
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, PartyPAN, PartyName,'Q3',ReturnType,CollectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '27EQ'" & _
-                " From " & tblName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "'" & _
-                " And Isnull(PartyPAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode"
+                " Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27EQ'" & _
+                " From [" & tblName & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & strStatus & "'" & _
+                " And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, PartyPAN, PartyName,'Q3',ReturnType,CollectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '27EQ'" & _
-                " From " & tblName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "'" & _
-                " And Ifnull(PartyPAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode"
+                " Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27EQ'" & _
+                " From `" & tblName & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & strStatus & "'" & _
+                " And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
             End If
             RunSql(strSql)
         End If
 
         'For 27EQ - Q4
         strStatus = ""
-        tblName = "TDS_Form27EQTCS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
+        tblName = "TDS_NonSalaryTCSTransaction_" & frmAssesseeIndex.cboFY.Text
         If sprStatus_Sheet1.Cells(7, 5).Value = True Then
             strStatus = "Revised"
         ElseIf sprStatus_Sheet1.Cells(6, 5).Value = True Then
@@ -459,16 +457,16 @@ Partial Public Class frmETDSReport
         If strStatus <> "" And CheckTableExist(tblName) = True Then
             If blnIsMySql = False Then
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, PartyPAN, PartyName,'Q4',ReturnType,CollectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '27EQ'" & _
-                " From " & tblName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "'" & _
-                " And Isnull(PartyPAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode"
+                " Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27EQ'" & _
+                " From [" & tblName & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & strStatus & "'" & _
+                " And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, PartyPAN, PartyName,'Q4',ReturnType,CollectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '27EQ'" & _
-                " From " & tblName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "'" & _
-                " And Ifnull(PartyPAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode"
+                " Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27EQ'" & _
+                " From `" & tblName & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & strStatus & "'" & _
+                " And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
             End If
             RunSql(strSql)
         End If
