@@ -20,32 +20,31 @@ Public Class frmChallanReport
         Dim strTable27QTDS As String
         Dim strTable27EQChallan As String
         Dim strTable27EQTDS As String
-        ' The financial year is part of the table name, so a year like 2023-24 becomes 2023_24,
-        ' giving for example TDS_Form24QChallan_2023_24_Q1.
-        Dim strSearch As String = cboTY.Text.Replace("-", "_")
+        ' The returns keep their challans in TDS_ComputationChallan and their deductions in one
+        ' table per form and year (the year as it stands), the quarter in a column of each.
         ' Return type goes inside a quoted MySQL literal, so backslashes and single quotes are
         ' doubled first.
         Dim strReturnType As String = cboReturnType.Text.Replace("\", "\\").Replace("'", "''")
 
         If cboForm.Text = "24Q" Then
-            strTable24QChallan = "TDS_Form24QChallan_" & strSearch & "_" & cboQuater.Text
-            strTable24QTDS = "TDS_Form24QTDS_" & strSearch & "_" & cboQuater.Text
+            strTable24QChallan = "TDS_ComputationChallan"
+            strTable24QTDS = "TDS_SalaryTDSTransaction_" & cboTY.Text
 
             ' Both the challan table and the deduction table must exist, because the query joins
             ' the two.
             If CheckTableExist(strTable24QChallan) = True And CheckTableExist(strTable24QTDS) = True Then
                 ' For 24Q the balance is TDS + Surcharge + EduCess minus the deductions booked
-                ' against the challan. Interest, fees and penalty are left out. The LEFT JOIN
+                ' against the challan. Interest, fees and other amounts are left out. The LEFT JOIN
                 ' keeps challans with no deductions, and COALESCE makes their utilized amount 0.
                 ' For example, 10000 + 0 + 400 with 9000 used leaves 1400.
                 strSqll = "SELECT 
-    C.SrNo, 
+    C.ChallanID, 
     (C.TDS + C.Surcharge + C.EduCess) AS TDSAmount, 
     C.Interest, 
     C.Fees, 
-    C.Penalty, 
+    C.Other, 
     C.TotalTaxDeposited AS ChallanAmount, 
-    C.Mode, 
+    C.ModeOfDeposite, 
     C.BSRCode, 
     C.ChallanNo, 
     C.DateOfDeposit, 
@@ -54,14 +53,15 @@ Public Class frmChallanReport
     ((C.TDS + C.Surcharge + C.EduCess) - COALESCE(T.UtilizedAmount,0)) AS BalanceAmount
 FROM " & strTable24QChallan & " C
 LEFT JOIN (
-    SELECT ChallanNo, 
-           SUM(TotalTDSDeposited) AS UtilizedAmount
-    FROM " & strTable24QTDS & "
-    WHERE AssesseeNo = " & lnAssesseeNo & " 
+    SELECT TagedChallanID, 
+           SUM(TotalTDS) AS UtilizedAmount
+    FROM " & If(blnIsMySql, "`" & strTable24QTDS & "`", "[" & strTable24QTDS & "]") & "
+    WHERE AssesseeNo = " & lnAssesseeNo & " AND Quarter = '" & cboQuater.Text & "' 
       AND ReturnType = '" & strReturnType & "'
-    GROUP BY ChallanNo
-) T ON C.SrNo = T.ChallanNo
+    GROUP BY TagedChallanID
+) T ON C.ChallanID = T.TagedChallanID
 WHERE C.AssesseeNo = " & lnAssesseeNo & "  AND C.ReturnType = '" & strReturnType & "'
+ AND C.FormType = '24Q' AND C.FY = '" & cboTY.Text & "' AND C.Quarter = '" & cboQuater.Text & "'
 ORDER BY C.DateOfDeposit"
             Else
                 ShowErrorMessage("Form 24Q Table not found for selected quater.")
@@ -107,72 +107,74 @@ WHERE C.AssesseeNo = " & lnAssesseeNo & "  AND C.ReturnType = '" & strReturnType
         End If
 
         If cboForm.Text = "27EQ" Then
-            strTable27EQChallan = "TDS_Form27EQChallan_" & strSearch & "_" & cboQuater.Text
-            strTable27EQTDS = "TDS_Form27EQTCS_" & strSearch & "_" & cboQuater.Text
+            strTable27EQChallan = "TDS_ComputationChallan"
+            strTable27EQTDS = "TDS_NonSalaryTCSTransaction_" & cboTY.Text
 
             If CheckTableExist(strTable27EQChallan) = True And CheckTableExist(strTable27EQTDS) = True Then
-                ' 27EQ collects tax, so the balance is taken from TCS and the deduction table is
-                ' named ...TCS_.
+                ' 27EQ collects tax: the challan's TDS column holds the tax collected, and the
+                ' collections are kept in the TCS table.
                 strSqll = "SELECT 
-    C.SrNo, 
-    C.TCS, 
+    C.ChallanID, 
+    C.TDS, 
     C.Interest, 
     C.Fees, 
     C.Other, 
     C.TotalTaxDeposited AS ChallanAmount, 
-    C.ModeOfDeposit, 
-    C.BankBranchCode AS BSRCode, 
-    C.ChallanNo AS ChallanNo, 
-    C.DateOfChallan, 
+    C.ModeOfDeposite, 
+    C.BSRCode, 
+    C.ChallanNo, 
+    C.DateOfDeposit, 
     C.MinorHead, 
     COALESCE(T.UtilizedAmount,0) AS UtilizedAmount, 
-    C.TCS - COALESCE(T.UtilizedAmount,0) AS BalanceAmount
+    C.TDS - COALESCE(T.UtilizedAmount,0) AS BalanceAmount
 FROM " & strTable27EQChallan & " C
 LEFT JOIN (
-   SELECT ChallanRowNo, 
-          SUM(TotalTaxDeposited) AS UtilizedAmount
-   FROM " & strTable27EQTDS & "
-   WHERE AssesseeNo = " & lnAssesseeNo & " 
+   SELECT TagedChallanID, 
+          SUM(TotalTDS) AS UtilizedAmount
+   FROM " & If(blnIsMySql, "`" & strTable27EQTDS & "`", "[" & strTable27EQTDS & "]") & "
+   WHERE AssesseeNo = " & lnAssesseeNo & " AND Quarter = '" & cboQuater.Text & "' 
     AND ReturnType = '" & strReturnType & "'
-   GROUP BY ChallanRowNo
-) T ON C.SrNo = T.ChallanRowNo
+   GROUP BY TagedChallanID
+) T ON C.ChallanID = T.TagedChallanID
 WHERE C.AssesseeNo = " & lnAssesseeNo & "  AND C.ReturnType = '" & strReturnType & "'
-ORDER BY C.DateOfChallan"
+ AND C.FormType = '27EQ' AND C.FY = '" & cboTY.Text & "' AND C.Quarter = '" & cboQuater.Text & "'
+ORDER BY C.DateOfDeposit"
             Else
                 ShowErrorMessage("Form 27EQ Table not found for selected quater.")
             End If
         End If
 
         If cboForm.Text = "27Q" Then
-            strTable27QChallan = "TDS_Form27QChallan_" & strSearch & "_" & cboQuater.Text
-            strTable27QTDS = "TDS_Form27QTDS_" & strSearch & "_" & cboQuater.Text
+            strTable27QChallan = "TDS_ComputationChallan"
+            strTable27QTDS = "TDS_NonResidentTDSTransaction_" & cboTY.Text
 
             If CheckTableExist(strTable27QChallan) = True And CheckTableExist(strTable27QTDS) = True Then
                 strSqll = "SELECT 
-    C.SrNo, 
+    C.ChallanID, 
     C.TDS, 
     C.Interest, 
     C.Fees, 
     C.Other, 
     C.TotalTaxDeposited AS ChallanAmount, 
-    C.ModeOfDeposit, 
-    C.BankBranchCode AS BSRCode, 
-    C.ChallanNo AS ChallanNo, 
-    C.DateOfChallan, 
+    C.ModeOfDeposite, 
+    C.BSRCode, 
+    C.ChallanNo, 
+    C.DateOfDeposit, 
     C.MinorHead, 
     COALESCE(T.UtilizedAmount,0) AS UtilizedAmount, 
     C.TDS - COALESCE(T.UtilizedAmount,0) AS BalanceAmount
 FROM " & strTable27QChallan & " C
 LEFT JOIN (
-   SELECT ChallanRowNo, 
-          SUM(TotalTaxDeposited) AS UtilizedAmount
-   FROM " & strTable27QTDS & "
-   WHERE AssesseeNo = " & lnAssesseeNo & " 
+   SELECT TagedChallanID, 
+          SUM(TotalTDS) AS UtilizedAmount
+   FROM " & If(blnIsMySql, "`" & strTable27QTDS & "`", "[" & strTable27QTDS & "]") & "
+   WHERE AssesseeNo = " & lnAssesseeNo & " AND Quarter = '" & cboQuater.Text & "' 
      AND ReturnType = '" & strReturnType & "'
-   GROUP BY ChallanRowNo
-) T ON C.SrNo = T.ChallanRowNo
+   GROUP BY TagedChallanID
+) T ON C.ChallanID = T.TagedChallanID
 WHERE C.AssesseeNo = " & lnAssesseeNo & " AND C.ReturnType = '" & strReturnType & "'
-ORDER BY C.DateOfChallan"
+ AND C.FormType = '27Q' AND C.FY = '" & cboTY.Text & "' AND C.Quarter = '" & cboQuater.Text & "'
+ORDER BY C.DateOfDeposit"
             Else
                 ShowErrorMessage("Form 27Q Table not found for selected quater.")
             End If

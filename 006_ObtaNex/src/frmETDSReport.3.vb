@@ -50,9 +50,9 @@ Partial Public Class frmETDSReport
             strReturnType = "Original"
         End If
 
-        ' Table names carry the financial year with hyphens turned into underscores. A year shown
-        ' as 2024-25 gives TDS_Form24QTDS_2024_25_Q1.
-        strTableName = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
+        ' Each form keeps one table per year (the year text as it stands), the quarter in its
+        ' Quarter column.
+        strTableName = "TDS_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text
 
         ' VB And does not short-circuit, so CheckTableExist is called even when no return type was
         ' chosen. The insert runs only when a return is chosen and the year's quarter table
@@ -69,10 +69,10 @@ Partial Public Class frmETDSReport
                 ' per payee, section and date: payments of 10000 and 5000 to one PAN under one
                 ' section on one date become a single row of 15000, with their tax summed the same
                 ' way.
-                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, EmployeeName,'Q1',ReturnType,SectionCode as SCode,DateOfPayment, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '24Q' From " & strTableName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment"
+                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, EmployeeName,'Q1',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '24Q' From [" & strTableName & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And ReturnType='" & strReturnType & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate"
                 Call Connect.RunSql(strSQL)
             Else
-                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, EmployeeName,'Q1',ReturnType,SectionCode as SCode,DateOfPayment, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '24Q' From " & strTableName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment"
+                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, EmployeeName,'Q1',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '24Q' From `" & strTableName & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And ReturnType='" & strReturnType & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate"
                 Call Connect.RunSql(strSQL)
             End If
         End If
@@ -82,7 +82,7 @@ Partial Public Class frmETDSReport
         strReturnType = ""
 
         'For Q2
-        strTableName = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
+        strTableName = "TDS_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text
         If Me.sprStatus_Sheet1.Cells(1, 3).Value = True Then
             strReturnType = "Revised"
         ElseIf Me.sprStatus_Sheet1.Cells(0, 3).Value = True Then
@@ -91,10 +91,10 @@ Partial Public Class frmETDSReport
 
         If strReturnType <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
-                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, EmployeeName,'Q2',ReturnType,SectionCode as SCode, DateOfPayment,Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted , '24Q' From " & strTableName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment"
+                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, EmployeeName,'Q2',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted , '24Q' From [" & strTableName & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & strReturnType & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate"
                 Call Connect.RunSql(strSQL)
             Else
-                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, EmployeeName,'Q2',ReturnType,SectionCode as SCode, DateOfPayment,Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted , '24Q' From " & strTableName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment"
+                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, EmployeeName,'Q2',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted , '24Q' From `" & strTableName & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & strReturnType & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate"
                 Call Connect.RunSql(strSQL)
             End If
         End If
@@ -102,7 +102,7 @@ Partial Public Class frmETDSReport
         strReturnType = ""
         'For Q3
 
-        strTableName = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
+        strTableName = "TDS_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text
         If Me.sprStatus_Sheet1.Cells(1, 4).Value = True Then
             strReturnType = "Revised"
         ElseIf Me.sprStatus_Sheet1.Cells(0, 4).Value = True Then
@@ -111,10 +111,10 @@ Partial Public Class frmETDSReport
 
         If strReturnType <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
-                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, EmployeeName,'Q3',ReturnType,SectionCode as SCode,DateOfPayment, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '24Q' From " & strTableName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment"
+                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, EmployeeName,'Q3',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '24Q' From [" & strTableName & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & strReturnType & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate"
                 Call Connect.RunSql(strSQL)
             Else
-                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, EmployeeName,'Q3',ReturnType,SectionCode as SCode,DateOfPayment, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '24Q' From " & strTableName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment"
+                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, EmployeeName,'Q3',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '24Q' From `" & strTableName & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & strReturnType & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate"
                 Call Connect.RunSql(strSQL)
             End If
 
@@ -122,7 +122,7 @@ Partial Public Class frmETDSReport
 
         strReturnType = ""
         'For Q4
-        strTableName = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
+        strTableName = "TDS_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text
         If Me.sprStatus_Sheet1.Cells(1, 5).Value = True Then
             strReturnType = "Revised"
         ElseIf Me.sprStatus_Sheet1.Cells(0, 5).Value = True Then
@@ -131,10 +131,10 @@ Partial Public Class frmETDSReport
 
         If strReturnType <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
-                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, EmployeeName,'Q4',ReturnType,SectionCode as SCode, DateOfPayment,Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '24Q' From " & strTableName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment"
+                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, EmployeeName,'Q4',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '24Q' From [" & strTableName & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & strReturnType & "' And isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate"
                 Call Connect.RunSql(strSQL)
             Else
-                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, EmployeeName,'Q4',ReturnType,SectionCode as SCode, DateOfPayment,Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '24Q' From " & strTableName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment"
+                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, EmployeeName,'Q4',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '24Q' From `" & strTableName & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & strReturnType & "' And ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate"
                 Call Connect.RunSql(strSQL)
             End If
         End If
@@ -143,7 +143,7 @@ Partial Public Class frmETDSReport
         ' and 3, and the quarter column follows the same 2 to 5 layout.
         strReturnType = ""
         'For Q1
-        strTableName = "TDS_Form26QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
+        strTableName = "TDS_NonSalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text
         If Me.sprStatus_Sheet1.Cells(3, 2).Value = True Then
             strReturnType = "Revised"
         ElseIf Me.sprStatus_Sheet1.Cells(2, 2).Value = True Then
@@ -152,20 +152,18 @@ Partial Public Class frmETDSReport
 
         If strReturnType <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
-                ' 26Q tables use DudecteePAN, DudecteeName, DateOfCredit, AmountOfPayment and
-                ' TotalTaxDeducted. They map into the same summary columns, with the date of
-                ' credit stored as PaymentDate. Null handling and filters match the 24Q queries.
-                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, DudecteePAN, DudecteeName,'Q1',ReturnType,SectionCode as SCode,DateOfCredit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '26Q' From [" & strTableName & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Isnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                ' Null handling and filters match the 24Q queries.
+                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '26Q' From [" & strTableName & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And ReturnType='" & strReturnType & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call Connect.RunSql(strSQL)
             Else
-                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, DudecteePAN, DudecteeName,'Q1',ReturnType,SectionCode as SCode,DateOfCredit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '26Q' From `" & strTableName & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Ifnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '26Q' From `" & strTableName & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And ReturnType='" & strReturnType & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call Connect.RunSql(strSQL)
             End If
         End If
 
         strReturnType = ""
         'For Q2
-        strTableName = "TDS_Form26QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
+        strTableName = "TDS_NonSalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text
         If Me.sprStatus_Sheet1.Cells(3, 3).Value = True Then
             strReturnType = "Revised"
         ElseIf Me.sprStatus_Sheet1.Cells(2, 3).Value = True Then
@@ -174,11 +172,11 @@ Partial Public Class frmETDSReport
 
         If strReturnType <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
-                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, DudecteePAN, DudecteeName,'Q2',ReturnType,SectionCode as SCode,DateOfCredit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '26Q' From [" & strTableName & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Isnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '26Q' From [" & strTableName & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & strReturnType & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call Connect.RunSql(strSQL)
 
             Else
-                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, DudecteePAN, DudecteeName,'Q2',ReturnType,SectionCode as SCode,DateOfCredit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '26Q' From `" & strTableName & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Ifnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '26Q' From `" & strTableName & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & strReturnType & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call Connect.RunSql(strSQL)
 
             End If
@@ -187,7 +185,7 @@ Partial Public Class frmETDSReport
 
         strReturnType = ""
         'For Q3
-        strTableName = "TDS_Form26QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
+        strTableName = "TDS_NonSalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text
         If Me.sprStatus_Sheet1.Cells(3, 4).Value = True Then
             strReturnType = "Revised"
         ElseIf Me.sprStatus_Sheet1.Cells(2, 4).Value = True Then
@@ -196,17 +194,17 @@ Partial Public Class frmETDSReport
 
         If strReturnType <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
-                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, DudecteePAN, DudecteeName,'Q3',ReturnType,SectionCode as SCode,DateOfCredit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '26Q' From [" & strTableName & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Isnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '26Q' From [" & strTableName & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & strReturnType & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call Connect.RunSql(strSQL)
             Else
-                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, DudecteePAN, DudecteeName,'Q3',ReturnType,SectionCode as SCode,DateOfCredit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '26Q' From `" & strTableName & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Ifnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '26Q' From `" & strTableName & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & strReturnType & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call Connect.RunSql(strSQL)
             End If
         End If
 
         strReturnType = ""
         'For Q4
-        strTableName = "TDS_Form26QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
+        strTableName = "TDS_NonSalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text
         If Me.sprStatus_Sheet1.Cells(3, 5).Value = True Then
             strReturnType = "Revised"
         ElseIf Me.sprStatus_Sheet1.Cells(2, 5).Value = True Then
@@ -215,10 +213,10 @@ Partial Public Class frmETDSReport
 
         If strReturnType <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
-                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, DudecteePAN, DudecteeName,'Q4',ReturnType,SectionCode as SCode,DateOfCredit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '26Q' From [" & strTableName & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Isnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '26Q' From [" & strTableName & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & strReturnType & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call Connect.RunSql(strSQL)
             Else
-                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, DudecteePAN, DudecteeName,'Q4',ReturnType,SectionCode as SCode,DateOfCredit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '26Q' From `" & strTableName & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Ifnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '26Q' From `" & strTableName & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & strReturnType & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call Connect.RunSql(strSQL)
             End If
 
@@ -229,7 +227,7 @@ Partial Public Class frmETDSReport
         ' stored.
         strReturnType = ""
         'For Q1
-        strTableName = "TDS_Form27QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
+        strTableName = "TDS_NonResidentTDSTransaction_" & frmAssesseeIndex.cboFY.Text
         If Me.sprStatus_Sheet1.Cells(5, 2).Value = True Then
             strReturnType = "Revised"
         ElseIf Me.sprStatus_Sheet1.Cells(4, 2).Value = True Then
@@ -238,10 +236,10 @@ Partial Public Class frmETDSReport
 
         If strReturnType <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
-                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, DudecteePAN, DudecteeName,'Q1',ReturnType,SectionCode as SCode,DateOfCredit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '27Q' From [" & strTableName & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Isnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27Q' From [" & strTableName & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And ReturnType='" & strReturnType & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call Connect.RunSql(strSQL)
             Else
-                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, DudecteePAN, DudecteeName,'Q1',ReturnType,SectionCode as SCode,DateOfCredit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '27Q' From `" & strTableName & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Ifnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27Q' From `" & strTableName & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And ReturnType='" & strReturnType & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call Connect.RunSql(strSQL)
             End If
 
@@ -249,7 +247,7 @@ Partial Public Class frmETDSReport
 
         strReturnType = ""
         'For Q2
-        strTableName = "TDS_Form27QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
+        strTableName = "TDS_NonResidentTDSTransaction_" & frmAssesseeIndex.cboFY.Text
         If Me.sprStatus_Sheet1.Cells(5, 3).Value = True Then
             strReturnType = "Revised"
         ElseIf Me.sprStatus_Sheet1.Cells(4, 3).Value = True Then
@@ -258,10 +256,10 @@ Partial Public Class frmETDSReport
 
         If strReturnType <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
-                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, DudecteePAN, DudecteeName,'Q2',ReturnType,SectionCode as SCode, DateOfCredit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '27Q' From " & strTableName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Isnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27Q' From [" & strTableName & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & strReturnType & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call Connect.RunSql(strSQL)
             Else
-                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, DudecteePAN, DudecteeName,'Q2',ReturnType,SectionCode as SCode, DateOfCredit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '27Q' From " & strTableName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Ifnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27Q' From `" & strTableName & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & strReturnType & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call Connect.RunSql(strSQL)
 
             End If
@@ -270,7 +268,7 @@ Partial Public Class frmETDSReport
 
         strReturnType = ""
         'For Q3
-        strTableName = "TDS_Form27QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
+        strTableName = "TDS_NonResidentTDSTransaction_" & frmAssesseeIndex.cboFY.Text
         If Me.sprStatus_Sheet1.Cells(5, 4).Value = True Then
             strReturnType = "Revised"
         ElseIf Me.sprStatus_Sheet1.Cells(4, 4).Value = True Then
@@ -279,17 +277,17 @@ Partial Public Class frmETDSReport
 
         If strReturnType <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
-                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, DudecteePAN, DudecteeName,'Q3',ReturnType,SectionCode as SCode, DateOfCredit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '27Q' From " & strTableName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Isnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27Q' From [" & strTableName & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & strReturnType & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call Connect.RunSql(strSQL)
             Else
-                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, DudecteePAN, DudecteeName,'Q3',ReturnType,SectionCode as SCode, DateOfCredit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '27Q' From " & strTableName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Ifnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27Q' From `" & strTableName & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & strReturnType & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call Connect.RunSql(strSQL)
             End If
         End If
 
         strReturnType = ""
         'For Q4
-        strTableName = "TDS_Form27QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
+        strTableName = "TDS_NonResidentTDSTransaction_" & frmAssesseeIndex.cboFY.Text
         If Me.sprStatus_Sheet1.Cells(5, 5).Value = True Then
             strReturnType = "Revised"
         ElseIf Me.sprStatus_Sheet1.Cells(4, 5).Value = True Then
@@ -298,10 +296,10 @@ Partial Public Class frmETDSReport
 
         If strReturnType <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
-                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, DudecteePAN, DudecteeName,'Q4',ReturnType,SectionCode as SCode,DateOfCredit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '27Q' From " & strTableName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Isnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27Q' From [" & strTableName & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & strReturnType & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call Connect.RunSql(strSQL)
             Else
-                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, DudecteePAN, DudecteeName,'Q4',ReturnType,SectionCode as SCode,DateOfCredit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '27Q' From " & strTableName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Ifnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27Q' From `" & strTableName & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & strReturnType & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call Connect.RunSql(strSQL)
             End If
 
@@ -310,7 +308,7 @@ Partial Public Class frmETDSReport
         ' From here the 27EQ tables are read, with status rows 6 and 7.
         strReturnType = ""
         'For Q1
-        strTableName = "TDS_Form27EQTCS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
+        strTableName = "TDS_NonSalaryTCSTransaction_" & frmAssesseeIndex.cboFY.Text
         If Me.sprStatus_Sheet1.Cells(7, 2).Value = True Then
             strReturnType = "Revised"
         ElseIf Me.sprStatus_Sheet1.Cells(6, 2).Value = True Then
@@ -322,10 +320,10 @@ Partial Public Class frmETDSReport
                 ' For 27EQ, party PAN and name, collection code, date of debit and tax collected
                 ' are stored in the same summary columns as deductions. For this form,
                 ' TotalTDSDeducted holds tax collected.
-                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PartyPAN, PartyName,'Q1',ReturnType,CollectionCode as SCode,DateOfDebit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '27EQ' From " & strTableName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And  ReturnType='" & strReturnType & "' And Isnull(PartyPAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit"
+                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27EQ' From [" & strTableName & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And  ReturnType='" & strReturnType & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call Connect.RunSql(strSQL)
             Else
-                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PartyPAN, PartyName,'Q1',ReturnType,CollectionCode as SCode,DateOfDebit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '27EQ' From " & strTableName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And  ReturnType='" & strReturnType & "' And Ifnull(PartyPAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit"
+                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27EQ' From `" & strTableName & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And  ReturnType='" & strReturnType & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call Connect.RunSql(strSQL)
             End If
 
@@ -333,7 +331,7 @@ Partial Public Class frmETDSReport
 
         strReturnType = ""
         'For Q2
-        strTableName = "TDS_Form27EQTCS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
+        strTableName = "TDS_NonSalaryTCSTransaction_" & frmAssesseeIndex.cboFY.Text
         If Me.sprStatus_Sheet1.Cells(7, 3).Value = True Then
             strReturnType = "Revised"
         ElseIf Me.sprStatus_Sheet1.Cells(6, 3).Value = True Then
@@ -342,10 +340,10 @@ Partial Public Class frmETDSReport
 
         If strReturnType <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
-                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PartyPAN, PartyName,'Q2',ReturnType,CollectionCode as SCode,DateOfDebit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '27EQ' From " & strTableName & "  Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Isnull(PartyPAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit"
+                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27EQ' From [" & strTableName & "]  Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & strReturnType & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call Connect.RunSql(strSQL)
             Else
-                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PartyPAN, PartyName,'Q2',ReturnType,CollectionCode as SCode,DateOfDebit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '27EQ' From " & strTableName & "  Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And IFNULL (PartyPAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And IFNULL (UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit"
+                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27EQ' From `" & strTableName & "`  Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & strReturnType & "' And IFNULL (PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And IFNULL (UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call Connect.RunSql(strSQL)
             End If
 
@@ -353,7 +351,7 @@ Partial Public Class frmETDSReport
 
         strReturnType = ""
         'For Q3
-        strTableName = "TDS_Form27EQTCS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
+        strTableName = "TDS_NonSalaryTCSTransaction_" & frmAssesseeIndex.cboFY.Text
         If Me.sprStatus_Sheet1.Cells(7, 4).Value = True Then
             strReturnType = "Revised"
         ElseIf Me.sprStatus_Sheet1.Cells(6, 4).Value = True Then
@@ -362,10 +360,10 @@ Partial Public Class frmETDSReport
 
         If strReturnType <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
-                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PartyPAN, PartyName,'Q3',ReturnType,CollectionCode as SCode, DateOfDebit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '27EQ' From " & strTableName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Isnull(PartyPAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit"
+                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27EQ' From [" & strTableName & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & strReturnType & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call Connect.RunSql(strSQL)
             Else
-                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PartyPAN, PartyName,'Q3',ReturnType,CollectionCode as SCode, DateOfDebit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '27EQ' From " & strTableName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Ifnull(PartyPAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit"
+                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27EQ' From `" & strTableName & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & strReturnType & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call Connect.RunSql(strSQL)
             End If
 
@@ -373,7 +371,7 @@ Partial Public Class frmETDSReport
 
         strReturnType = ""
         'For Q4
-        strTableName = "TDS_Form27EQTCS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
+        strTableName = "TDS_NonSalaryTCSTransaction_" & frmAssesseeIndex.cboFY.Text
         If Me.sprStatus_Sheet1.Cells(7, 5).Value = True Then
             strReturnType = "Revised"
         ElseIf Me.sprStatus_Sheet1.Cells(6, 5).Value = True Then
@@ -382,10 +380,10 @@ Partial Public Class frmETDSReport
 
         If strReturnType <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
-                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PartyPAN, PartyName,'Q4',ReturnType,CollectionCode as SCode, DateOfDebit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '27EQ' From " & strTableName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Isnull(PartyPAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit"
+                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27EQ' From [" & strTableName & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & strReturnType & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call Connect.RunSql(strSQL)
             Else
-                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PartyPAN, PartyName,'Q4',ReturnType,CollectionCode as SCode, DateOfDebit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '27EQ' From " & strTableName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Ifnull(PartyPAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit"
+                strSQL = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27EQ' From `" & strTableName & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & strReturnType & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call Connect.RunSql(strSQL)
             End If
 

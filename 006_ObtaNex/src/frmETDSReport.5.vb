@@ -71,9 +71,9 @@ Partial Public Class frmETDSReport
         RunSql(strQuerry)
 
         strStatus = ""
-        ' The table name follows the financial year text with hyphens turned into underscores.
-        ' Example: "2024-25" gives TDS_Form24QTDS_2024_25_Q1.
-        strTDSFromTable = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
+        ' Each form keeps one table per year (the year text as it stands), the quarter in its
+        ' Quarter column.
+        strTDSFromTable = "TDS_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text
 
         ' sprStatus holds two rows per form: the even row is Original and the odd row is Revised.
         ' Columns 2 to 5 are Q1 to Q4. Rows 0/1 are 24Q, 2/3 are 26Q, 4/5 are 27Q and 6/7 are
@@ -96,10 +96,10 @@ Partial Public Class frmETDSReport
                 ' Groups by PAN and name, so one deductee listed under two spellings of the name
                 ' yields two summary rows. The Order By here does not set the display order; the
                 ' read at 391 sorts again.
-                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, EmployeeName,'Q1',ReturnType,SectionCode as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '24Q' From " & strTDSFromTable & " Where AssesseeNo = " & lnSelectedAssesseeNo & " And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode"
+                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, EmployeeName,'Q1',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '24Q' From [" & strTDSFromTable & "] Where AssesseeNo = " & lnSelectedAssesseeNo & " And Quarter='Q1' And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection"
                 RunSql(strQuerry)
             Else
-                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, EmployeeName,'Q1',ReturnType,SectionCode as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '24Q' From " & strTDSFromTable & " Where AssesseeNo = " & lnSelectedAssesseeNo & " And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode"
+                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, EmployeeName,'Q1',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '24Q' From `" & strTDSFromTable & "` Where AssesseeNo = " & lnSelectedAssesseeNo & " And Quarter='Q1' And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection"
                 RunSql(strQuerry)
             End If
         End If
@@ -107,7 +107,7 @@ Partial Public Class frmETDSReport
 
         ' Reset so that an unticked quarter does not inherit the previous quarter's status.
         strStatus = ""
-        strTDSFromTable = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
+        strTDSFromTable = "TDS_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text
 
         If sprStatus_Sheet1.Cells(1, 3).Value = True Then
             strStatus = "Revised"
@@ -118,16 +118,16 @@ Partial Public Class frmETDSReport
 
         If strStatus <> "" And CheckTableExist(strTDSFromTable) = True Then
             If Not blnIsMySql Then
-                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, EmployeeName,'Q2',ReturnType,SectionCode as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted , '24Q' From " & strTDSFromTable & " Where AssesseeNo = " & lnAssesseeNo & " And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode"
+                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, EmployeeName,'Q2',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted , '24Q' From [" & strTDSFromTable & "] Where AssesseeNo = " & lnAssesseeNo & " And Quarter='Q2' And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection"
                 RunSql(strQuerry)
             Else
-                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, EmployeeName,'Q2',ReturnType,SectionCode as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted , '24Q' From " & strTDSFromTable & " Where AssesseeNo = " & lnAssesseeNo & " And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode"
+                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, EmployeeName,'Q2',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted , '24Q' From `" & strTDSFromTable & "` Where AssesseeNo = " & lnAssesseeNo & " And Quarter='Q2' And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection"
                 RunSql(strQuerry)
             End If
         End If
 
         strStatus = ""
-        strTDSFromTable = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
+        strTDSFromTable = "TDS_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text
 
         If sprStatus_Sheet1.Cells(1, 4).Value = True Then
             strStatus = "Revised"
@@ -138,17 +138,17 @@ Partial Public Class frmETDSReport
 
         If strStatus <> "" And CheckTableExist(strTDSFromTable) = True Then
             If Not blnIsMySql Then
-                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, EmployeeName,'Q3',ReturnType,SectionCode as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '24Q' From " & strTDSFromTable & " Where AssesseeNo = " & lnSelectedAssesseeNo & " And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode"
+                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, EmployeeName,'Q3',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '24Q' From [" & strTDSFromTable & "] Where AssesseeNo = " & lnSelectedAssesseeNo & " And Quarter='Q3' And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection"
                 RunSql(strQuerry)
             Else
-                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, EmployeeName,'Q3',ReturnType,SectionCode as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '24Q' From " & strTDSFromTable & " Where AssesseeNo = " & lnSelectedAssesseeNo & " And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode"
+                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, EmployeeName,'Q3',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '24Q' From `" & strTDSFromTable & "` Where AssesseeNo = " & lnSelectedAssesseeNo & " And Quarter='Q3' And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection"
                 RunSql(strQuerry)
             End If
         End If
 
 
         strStatus = ""
-        strTDSFromTable = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
+        strTDSFromTable = "TDS_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text
         If sprStatus_Sheet1.Cells(1, 5).Value = True Then
             strStatus = "Revised"
 
@@ -158,10 +158,10 @@ Partial Public Class frmETDSReport
 
         If strStatus <> "" And CheckTableExist(strTDSFromTable) = True Then
             If Not blnIsMySql Then
-                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, EmployeeName,'Q4',ReturnType,SectionCode as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '24Q' From " & strTDSFromTable & " Where AssesseeNo = " & lnAssesseeNo & " And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode"
+                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, EmployeeName,'Q4',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '24Q' From [" & strTDSFromTable & "] Where AssesseeNo = " & lnAssesseeNo & " And Quarter='Q4' And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection"
                 RunSql(strQuerry)
             Else
-                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, EmployeeName,'Q4',ReturnType,SectionCode as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '24Q' From " & strTDSFromTable & " Where AssesseeNo = " & lnAssesseeNo & " And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode"
+                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, EmployeeName,'Q4',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '24Q' From `" & strTDSFromTable & "` Where AssesseeNo = " & lnAssesseeNo & " And Quarter='Q4' And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection"
                 RunSql(strQuerry)
             End If
         End If
@@ -169,7 +169,7 @@ Partial Public Class frmETDSReport
 
         strStatus = ""
         ' Form 26Q repeats the 24Q pattern, using sprStatus rows 2 and 3.
-        strTDSFromTable = "TDS_Form26QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
+        strTDSFromTable = "TDS_NonSalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text
 
         If sprStatus_Sheet1.Cells(3, 2).Value = True Then
             strStatus = "Revised"
@@ -180,20 +180,18 @@ Partial Public Class frmETDSReport
 
         If strStatus <> "" And CheckTableExist(strTDSFromTable) = True Then
             If Not blnIsMySql Then
-                ' Form 26Q and 27Q tables spell their columns DudecteePAN and DudecteeName. These
-                ' columns, AmountOfPayment and TotalTaxDeducted are mapped onto the same summary
-                ' columns as 24Q.
-                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, DudecteePAN, DudecteeName,'Q1',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '26Q' From " & strTDSFromTable & " Where AssesseeNo = " & lnAssesseeNo & " And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                ' Form 26Q and 27Q rows map onto the same summary columns as 24Q.
+                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '26Q' From [" & strTDSFromTable & "] Where AssesseeNo = " & lnAssesseeNo & " And Quarter='Q1' And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strQuerry)
             Else
-                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, DudecteePAN, DudecteeName,'Q1',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '26Q' From " & strTDSFromTable & " Where AssesseeNo = " & lnAssesseeNo & " And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '26Q' From `" & strTDSFromTable & "` Where AssesseeNo = " & lnAssesseeNo & " And Quarter='Q1' And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strQuerry)
             End If
         End If
 
 
         strStatus = ""
-        strTDSFromTable = "TDS_Form26QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
+        strTDSFromTable = "TDS_NonSalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text
 
         If sprStatus_Sheet1.Cells(3, 3).Value = True Then
             strStatus = "Revised"
@@ -204,16 +202,16 @@ Partial Public Class frmETDSReport
 
         If strStatus <> "" And CheckTableExist(strTDSFromTable) = True Then
             If Not blnIsMySql Then
-                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, DudecteePAN, DudecteeName,'Q2',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '26Q' From " & strTDSFromTable & " Where AssesseeNo = " & lnSelectedAssesseeNo & " And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '26Q' From [" & strTDSFromTable & "] Where AssesseeNo = " & lnSelectedAssesseeNo & " And Quarter='Q2' And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strQuerry)
             Else
-                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, DudecteePAN, DudecteeName,'Q2',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '26Q' From " & strTDSFromTable & " Where AssesseeNo = " & lnSelectedAssesseeNo & " And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '26Q' From `" & strTDSFromTable & "` Where AssesseeNo = " & lnSelectedAssesseeNo & " And Quarter='Q2' And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strQuerry)
             End If
         End If
 
         strStatus = ""
-        strTDSFromTable = "TDS_Form26QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
+        strTDSFromTable = "TDS_NonSalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text
 
         If sprStatus_Sheet1.Cells(3, 4).Value = True Then
             strStatus = "Revised"
@@ -224,16 +222,16 @@ Partial Public Class frmETDSReport
 
         If strStatus <> "" And CheckTableExist(strTDSFromTable) = True Then
             If Not blnIsMySql Then
-                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, DudecteePAN, DudecteeName,'Q3',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '26Q' From " & strTDSFromTable & " Where AssesseeNo = " & lnSelectedAssesseeNo & " And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '26Q' From [" & strTDSFromTable & "] Where AssesseeNo = " & lnSelectedAssesseeNo & " And Quarter='Q3' And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strQuerry)
             Else
-                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, DudecteePAN, DudecteeName,'Q3',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '26Q' From " & strTDSFromTable & " Where AssesseeNo = " & lnSelectedAssesseeNo & " And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '26Q' From `" & strTDSFromTable & "` Where AssesseeNo = " & lnSelectedAssesseeNo & " And Quarter='Q3' And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strQuerry)
             End If
         End If
 
         strStatus = ""
-        strTDSFromTable = "TDS_Form26QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
+        strTDSFromTable = "TDS_NonSalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text
         If sprStatus_Sheet1.Cells(3, 5).Value = True Then
             strStatus = "Revised"
 
@@ -243,10 +241,10 @@ Partial Public Class frmETDSReport
 
         If strStatus <> "" And CheckTableExist(strTDSFromTable) = True Then
             If Not blnIsMySql Then
-                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, DudecteePAN, DudecteeName,'Q4',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '26Q' From " & strTDSFromTable & " Where AssesseeNo = " & lnSelectedAssesseeNo & " And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '26Q' From [" & strTDSFromTable & "] Where AssesseeNo = " & lnSelectedAssesseeNo & " And Quarter='Q4' And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strQuerry)
             Else
-                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, DudecteePAN, DudecteeName,'Q4',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '26Q' From " & strTDSFromTable & " Where AssesseeNo = " & lnSelectedAssesseeNo & " And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '26Q' From `" & strTDSFromTable & "` Where AssesseeNo = " & lnSelectedAssesseeNo & " And Quarter='Q4' And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strQuerry)
             End If
         End If
@@ -254,7 +252,7 @@ Partial Public Class frmETDSReport
 
         strStatus = ""
         ' Form 27Q uses sprStatus rows 4 and 5.
-        strTDSFromTable = "TDS_Form27QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
+        strTDSFromTable = "TDS_NonResidentTDSTransaction_" & frmAssesseeIndex.cboFY.Text
         If sprStatus_Sheet1.Cells(5, 2).Value = True Then
             strStatus = "Revised"
 
@@ -264,17 +262,17 @@ Partial Public Class frmETDSReport
 
         If strStatus <> "" And CheckTableExist(strTDSFromTable) = True Then
             If Not blnIsMySql Then
-                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, DudecteePAN, DudecteeName,'Q1',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '27Q' From " & strTDSFromTable & " Where AssesseeNo = " & lnSelectedAssesseeNo & " And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27Q' From [" & strTDSFromTable & "] Where AssesseeNo = " & lnSelectedAssesseeNo & " And Quarter='Q1' And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strQuerry)
             Else
-                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, DudecteePAN, DudecteeName,'Q1',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '27Q' From " & strTDSFromTable & " Where AssesseeNo = " & lnSelectedAssesseeNo & " And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27Q' From `" & strTDSFromTable & "` Where AssesseeNo = " & lnSelectedAssesseeNo & " And Quarter='Q1' And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strQuerry)
             End If
         End If
 
 
         strStatus = ""
-        strTDSFromTable = "TDS_Form27QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
+        strTDSFromTable = "TDS_NonResidentTDSTransaction_" & frmAssesseeIndex.cboFY.Text
         If sprStatus_Sheet1.Cells(5, 3).Value = True Then
             strStatus = "Revised"
 
@@ -284,16 +282,16 @@ Partial Public Class frmETDSReport
 
         If strStatus <> "" And CheckTableExist(strTDSFromTable) = True Then
             If Not blnIsMySql Then
-                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, DudecteePAN, DudecteeName,'Q2',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '27Q' From " & strTDSFromTable & " Where AssesseeNo = " & lnSelectedAssesseeNo & " And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27Q' From [" & strTDSFromTable & "] Where AssesseeNo = " & lnSelectedAssesseeNo & " And Quarter='Q2' And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strQuerry)
             Else
-                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, DudecteePAN, DudecteeName,'Q2',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '27Q' From " & strTDSFromTable & " Where AssesseeNo = " & lnSelectedAssesseeNo & " And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27Q' From `" & strTDSFromTable & "` Where AssesseeNo = " & lnSelectedAssesseeNo & " And Quarter='Q2' And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strQuerry)
             End If
         End If
 
         strStatus = ""
-        strTDSFromTable = "TDS_Form27QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
+        strTDSFromTable = "TDS_NonResidentTDSTransaction_" & frmAssesseeIndex.cboFY.Text
         If sprStatus_Sheet1.Cells(5, 4).Value = True Then
             strStatus = "Revised"
 
@@ -303,17 +301,17 @@ Partial Public Class frmETDSReport
 
         If strStatus <> "" And CheckTableExist(strTDSFromTable) = True Then
             If Not blnIsMySql Then
-                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, DudecteePAN, DudecteeName,'Q3',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '27Q' From " & strTDSFromTable & " Where AssesseeNo = " & lnSelectedAssesseeNo & " And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27Q' From [" & strTDSFromTable & "] Where AssesseeNo = " & lnSelectedAssesseeNo & " And Quarter='Q3' And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strQuerry)
             Else
-                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, DudecteePAN, DudecteeName,'Q3',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '27Q' From " & strTDSFromTable & " Where AssesseeNo = " & lnSelectedAssesseeNo & " And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27Q' From `" & strTDSFromTable & "` Where AssesseeNo = " & lnSelectedAssesseeNo & " And Quarter='Q3' And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strQuerry)
             End If
         End If
 
 
         strStatus = ""
-        strTDSFromTable = "TDS_Form27QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
+        strTDSFromTable = "TDS_NonResidentTDSTransaction_" & frmAssesseeIndex.cboFY.Text
         If sprStatus_Sheet1.Cells(5, 5).Value = True Then
             strStatus = "Revised"
 
@@ -323,10 +321,10 @@ Partial Public Class frmETDSReport
 
         If strStatus <> "" And CheckTableExist(strTDSFromTable) = True Then
             If Not blnIsMySql Then
-                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, DudecteePAN, DudecteeName,'Q4',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '27Q' From " & strTDSFromTable & " Where AssesseeNo = " & lnSelectedAssesseeNo & " And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27Q' From [" & strTDSFromTable & "] Where AssesseeNo = " & lnSelectedAssesseeNo & " And Quarter='Q4' And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strQuerry)
             Else
-                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, DudecteePAN, DudecteeName,'Q4',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '27Q' From " & strTDSFromTable & " Where AssesseeNo = " & lnSelectedAssesseeNo & " And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27Q' From `" & strTDSFromTable & "` Where AssesseeNo = " & lnSelectedAssesseeNo & " And Quarter='Q4' And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strQuerry)
             End If
         End If
@@ -335,7 +333,7 @@ Partial Public Class frmETDSReport
         strStatus = ""
         ' Form 27EQ uses sprStatus rows 6 and 7, and its source tables use Party columns instead
         ' of deductee columns.
-        strTDSFromTable = "TDS_Form27EQTCS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
+        strTDSFromTable = "TDS_NonSalaryTCSTransaction_" & frmAssesseeIndex.cboFY.Text
         If sprStatus_Sheet1.Cells(7, 2).Value = True Then
             strStatus = "Revised"
 
@@ -345,19 +343,19 @@ Partial Public Class frmETDSReport
 
         If strStatus <> "" Then
             If Not blnIsMySql Then
-                ' For 27EQ, CollectionCode is stored as SectionCode and TotalTaxCollected as
+                ' For 27EQ, the collection code is stored as SectionCode and the tax collected as
                 ' TotalTDSDeducted. Collection and deduction rows therefore share the report
                 ' columns and are grouped by that code.
-                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PartyPAN, PartyName,'Q1',ReturnType,CollectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '27EQ' From " & strTDSFromTable & " Where AssesseeNo = " & lnSelectedAssesseeNo & " And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode"
+                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27EQ' From [" & strTDSFromTable & "] Where AssesseeNo = " & lnSelectedAssesseeNo & " And Quarter='Q1' And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strQuerry)
             Else
-                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PartyPAN, PartyName,'Q1',ReturnType,CollectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '27EQ' From " & strTDSFromTable & " Where AssesseeNo = " & lnSelectedAssesseeNo & " And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode"
+                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27EQ' From `" & strTDSFromTable & "` Where AssesseeNo = " & lnSelectedAssesseeNo & " And Quarter='Q1' And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strQuerry)
             End If
         End If
 
         strStatus = ""
-        strTDSFromTable = "TDS_Form27EQTCS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
+        strTDSFromTable = "TDS_NonSalaryTCSTransaction_" & frmAssesseeIndex.cboFY.Text
         If sprStatus_Sheet1.Cells(7, 3).Value = True Then
             strStatus = "Revised"
 
@@ -367,17 +365,17 @@ Partial Public Class frmETDSReport
 
         If strStatus <> "" And CheckTableExist(strTDSFromTable) = True Then
             If Not blnIsMySql Then
-                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PartyPAN, PartyName,'Q2',ReturnType,CollectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '27EQ' From " & strTDSFromTable & " Where AssesseeNo = " & lnSelectedAssesseeNo & " And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode"
+                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27EQ' From [" & strTDSFromTable & "] Where AssesseeNo = " & lnSelectedAssesseeNo & " And Quarter='Q2' And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strQuerry)
             Else
-                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PartyPAN, PartyName,'Q2',ReturnType,CollectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '27EQ' From " & strTDSFromTable & " Where AssesseeNo = " & lnSelectedAssesseeNo & " And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode"
+                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27EQ' From `" & strTDSFromTable & "` Where AssesseeNo = " & lnSelectedAssesseeNo & " And Quarter='Q2' And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strQuerry)
             End If
         End If
 
 
         strStatus = ""
-        strTDSFromTable = "TDS_Form27EQTCS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
+        strTDSFromTable = "TDS_NonSalaryTCSTransaction_" & frmAssesseeIndex.cboFY.Text
         If sprStatus_Sheet1.Cells(7, 4).Value = True Then
             strStatus = "Revised"
 
@@ -387,17 +385,17 @@ Partial Public Class frmETDSReport
 
         If strStatus <> "" And CheckTableExist(strTDSFromTable) = True Then
             If Not blnIsMySql Then
-                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PartyPAN, PartyName,'Q3',ReturnType,CollectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '27EQ' From " & strTDSFromTable & " Where AssesseeNo = " & lnSelectedAssesseeNo & " And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode"
+                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27EQ' From [" & strTDSFromTable & "] Where AssesseeNo = " & lnSelectedAssesseeNo & " And Quarter='Q3' And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strQuerry)
             Else
-                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PartyPAN, PartyName,'Q3',ReturnType,CollectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '27EQ' From " & strTDSFromTable & " Where AssesseeNo = " & lnSelectedAssesseeNo & " And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode"
+                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27EQ' From `" & strTDSFromTable & "` Where AssesseeNo = " & lnSelectedAssesseeNo & " And Quarter='Q3' And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strQuerry)
             End If
         End If
 
 
         strStatus = ""
-        strTDSFromTable = "TDS_Form27EQTCS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
+        strTDSFromTable = "TDS_NonSalaryTCSTransaction_" & frmAssesseeIndex.cboFY.Text
         If sprStatus_Sheet1.Cells(7, 5).Value = True Then
             strStatus = "Revised"
 
@@ -407,10 +405,10 @@ Partial Public Class frmETDSReport
 
         If strStatus <> "" And CheckTableExist(strTDSFromTable) = True Then
             If Not blnIsMySql Then
-                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PartyPAN, PartyName,'Q4',ReturnType,CollectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '27EQ' From " & strTDSFromTable & " Where AssesseeNo = " & lnSelectedAssesseeNo & " And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode"
+                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27EQ' From [" & strTDSFromTable & "] Where AssesseeNo = " & lnSelectedAssesseeNo & " And Quarter='Q4' And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strQuerry)
             Else
-                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PartyPAN, PartyName,'Q4',ReturnType,CollectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '27EQ' From " & strTDSFromTable & " Where AssesseeNo = " & lnSelectedAssesseeNo & " And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode"
+                strQuerry = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27EQ' From `" & strTDSFromTable & "` Where AssesseeNo = " & lnSelectedAssesseeNo & " And Quarter='Q4' And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strQuerry)
             End If
         End If

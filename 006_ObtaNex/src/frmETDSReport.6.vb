@@ -61,10 +61,9 @@ Partial Public Class frmETDSReport
         Dim strTableName As String
 
         strStatus = ""
-        ' The table name carries the year with hyphens turned into underscores. A year text of
-        ' 2024-25 gives TDS_Form24QTDS_2024_25_Q1. The same pattern with _Q2 to _Q4 and other form
-        ' prefixes is used for every block below.
-        strTableName = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
+        ' Each form keeps one table per year (the year text as it stands), the quarter in its
+        ' Quarter column; every block below reads its form's table so.
+        strTableName = "TDS_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text
         ' The status grid holds two rows per form, with the even row for Original and the odd row
         ' for Revised. Rows 0/1 are 24Q, 2/3 are 26Q, 4/5 are 27Q and 6/7 are 27EQ, and columns 2
         ' to 5 are Q1 to Q4. Revised is tested first, so it wins when both boxes are ticked.
@@ -89,17 +88,17 @@ Partial Public Class frmETDSReport
                 ' section on one date become one row of 8000. The quarter and form number are
                 ' written as literals because the source table holds neither.
                 SqlString = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   " &
-                     "Select AssesseeNo, PAN, EmployeeName,'Q1',ReturnType,SectionCode as SCode,DateOfPayment, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '24Q' " &
-                       "From " & strTableName &
-                     " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete') " &
-                     " Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment"
+                     "Select AssesseeNo, PAN, EmployeeName,'Q1',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '24Q' " &
+                       "From [" & strTableName & "]" &
+                     " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete') " &
+                     " Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate"
                 RunSql(SqlString)
             Else
                 SqlString = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   " &
-                     "Select AssesseeNo, PAN, EmployeeName,'Q1',ReturnType,SectionCode as SCode,DateOfPayment, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '24Q' " &
-                       "From " & strTableName &
-                     " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " &
-                     " Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment"
+                     "Select AssesseeNo, PAN, EmployeeName,'Q1',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '24Q' " &
+                       "From `" & strTableName & "`" &
+                     " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " &
+                     " Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate"
                 RunSql(SqlString)
             End If
         End If
@@ -108,7 +107,7 @@ Partial Public Class frmETDSReport
         ' The status is reset before each quarter so one quarter's choice never carries into the
         ' next.
         strStatus = ""
-        strTableName = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
+        strTableName = "TDS_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text
         If sprStatus_Sheet1.Cells(1, 3).Value = True Then
             strStatus = "Revised"
         Else
@@ -120,23 +119,23 @@ Partial Public Class frmETDSReport
         If strStatus <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
                 SqlString = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   " &
-                         "Select AssesseeNo, PAN, EmployeeName,'Q2',ReturnType,SectionCode as SCode, DateOfPayment,Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted , '24Q' " &
-                         "From " & strTableName &
-                         " Where AssesseeNo = " & lnAssesseeNo & " And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete') " &
-                         " Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment"
+                         "Select AssesseeNo, PAN, EmployeeName,'Q2',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted , '24Q' " &
+                         "From [" & strTableName & "]" &
+                         " Where AssesseeNo = " & lnAssesseeNo & " And Quarter='Q2' And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete') " &
+                         " Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate"
                 RunSql(SqlString)
             Else
                 SqlString = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   " &
-                         "Select AssesseeNo, PAN, EmployeeName,'Q2',ReturnType,SectionCode as SCode, DateOfPayment,Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted , '24Q' " &
-                         "From " & strTableName &
-                         " Where AssesseeNo = " & lnAssesseeNo & " And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " &
-                         " Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment"
+                         "Select AssesseeNo, PAN, EmployeeName,'Q2',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted , '24Q' " &
+                         "From `" & strTableName & "`" &
+                         " Where AssesseeNo = " & lnAssesseeNo & " And Quarter='Q2' And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " &
+                         " Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate"
                 RunSql(SqlString)
             End If
         End If
 
         strStatus = ""
-        strTableName = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
+        strTableName = "TDS_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text
         If sprStatus_Sheet1.Cells(1, 4).Value = True Then
             strStatus = "Revised"
         Else
@@ -148,23 +147,23 @@ Partial Public Class frmETDSReport
         If strStatus <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
                 SqlString = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   " &
-                         "Select AssesseeNo, PAN, EmployeeName,'Q3',ReturnType,SectionCode as SCode, DateOfPayment,Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '24Q' " &
-                         "From " & strTableName &
-                         " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete') " &
-                         " Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment"
+                         "Select AssesseeNo, PAN, EmployeeName,'Q3',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '24Q' " &
+                         "From [" & strTableName & "]" &
+                         " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete') " &
+                         " Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate"
                 RunSql(SqlString)
             Else
                 SqlString = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   " &
-                         "Select AssesseeNo, PAN, EmployeeName,'Q3',ReturnType,SectionCode as SCode, DateOfPayment,Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '24Q' " &
-                         "From " & strTableName &
-                         " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " &
-                         " Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment"
+                         "Select AssesseeNo, PAN, EmployeeName,'Q3',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '24Q' " &
+                         "From `" & strTableName & "`" &
+                         " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " &
+                         " Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate"
                 RunSql(SqlString)
             End If
         End If
 
         strStatus = ""
-        strTableName = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
+        strTableName = "TDS_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text
         If sprStatus_Sheet1.Cells(1, 5).Value = True Then
             strStatus = "Revised"
         Else
@@ -176,26 +175,25 @@ Partial Public Class frmETDSReport
         If strStatus <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
                 SqlString = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   " &
-                         "Select AssesseeNo, PAN, EmployeeName,'Q4',ReturnType,SectionCode as SCode,DateOfPayment, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '24Q' " &
-                         "From " & strTableName &
-                         " Where AssesseeNo = " & lnAssesseeNo & " And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete') " &
-                         " Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment"
+                         "Select AssesseeNo, PAN, EmployeeName,'Q4',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '24Q' " &
+                         "From [" & strTableName & "]" &
+                         " Where AssesseeNo = " & lnAssesseeNo & " And Quarter='Q4' And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete') " &
+                         " Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate"
                 RunSql(SqlString)
             Else
                 SqlString = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   " &
-                         "Select AssesseeNo, PAN, EmployeeName,'Q4',ReturnType,SectionCode as SCode,DateOfPayment, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '24Q' " &
-                         "From " & strTableName &
-                         " Where AssesseeNo = " & lnAssesseeNo & " And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " &
-                         " Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment"
+                         "Select AssesseeNo, PAN, EmployeeName,'Q4',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '24Q' " &
+                         "From `" & strTableName & "`" &
+                         " Where AssesseeNo = " & lnAssesseeNo & " And Quarter='Q4' And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " &
+                         " Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate"
                 RunSql(SqlString)
             End If
         End If
 
-        ' The 26Q tables use different column names: DudecteePAN, DudecteeName, DateOfCredit,
-        ' AmountOfPayment and TotalTaxDeducted. Each maps onto the same summary columns as 24Q.
+        ' The 26Q rows map onto the same summary columns as 24Q.
         ' The 26Q status rows are 2 and 3.
         strStatus = ""
-        strTableName = "TDS_Form26QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
+        strTableName = "TDS_NonSalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text
         If sprStatus_Sheet1.Cells(3, 2).Value = True Then
             strStatus = "Revised"
         Else
@@ -207,24 +205,24 @@ Partial Public Class frmETDSReport
         If strStatus <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
                 SqlString = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   " &
-                             "Select AssesseeNo, DudecteePAN, DudecteeName,'Q1',ReturnType,SectionCode as SCode, DateOfCredit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '26Q' " &
-                             "From " & strTableName &
-                             " Where AssesseeNo = " & lnAssesseeNo & " And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete') " &
-                             " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                             "Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '26Q' " &
+                             "From [" & strTableName & "]" &
+                             " Where AssesseeNo = " & lnAssesseeNo & " And Quarter='Q1' And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete') " &
+                             " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 RunSql(SqlString)
             Else
                 SqlString = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   " &
-                             "Select AssesseeNo, DudecteePAN, DudecteeName,'Q1',ReturnType,SectionCode as SCode, DateOfCredit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '26Q' " &
-                             "From " & strTableName &
-                             " Where AssesseeNo = " & lnAssesseeNo & " And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " &
-                             " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                             "Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '26Q' " &
+                             "From `" & strTableName & "`" &
+                             " Where AssesseeNo = " & lnAssesseeNo & " And Quarter='Q1' And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " &
+                             " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 RunSql(SqlString)
             End If
         End If
 
 
         strStatus = ""
-        strTableName = "TDS_Form26QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
+        strTableName = "TDS_NonSalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text
         If sprStatus_Sheet1.Cells(3, 3).Value = True Then
             strStatus = "Revised"
         Else
@@ -236,23 +234,23 @@ Partial Public Class frmETDSReport
         If strStatus <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
                 SqlString = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   " &
-                         "Select AssesseeNo, DudecteePAN, DudecteeName,'Q2',ReturnType,SectionCode as SCode, DateOfCredit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '26Q' " &
-                         "From " & strTableName &
-                         " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')  " &
-                         " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                         "Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '26Q' " &
+                         "From [" & strTableName & "]" &
+                         " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')  " &
+                         " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 RunSql(SqlString)
             Else
                 SqlString = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   " &
-                         "Select AssesseeNo, DudecteePAN, DudecteeName,'Q2',ReturnType,SectionCode as SCode, DateOfCredit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '26Q' " &
-                         "From " & strTableName &
-                         " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')  " &
-                         " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                         "Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '26Q' " &
+                         "From `" & strTableName & "`" &
+                         " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')  " &
+                         " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 RunSql(SqlString)
             End If
         End If
 
         strStatus = ""
-        strTableName = "TDS_Form26QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
+        strTableName = "TDS_NonSalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text
         If sprStatus_Sheet1.Cells(3, 4).Value = True Then
             strStatus = "Revised"
         Else
@@ -264,23 +262,23 @@ Partial Public Class frmETDSReport
         If strStatus <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
                 SqlString = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   " &
-                 "Select AssesseeNo, DudecteePAN, DudecteeName,'Q3',ReturnType,SectionCode as SCode, DateOfCredit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '26Q' " &
-                 "From " & strTableName &
-                 " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')  " &
-                 " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                 "Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '26Q' " &
+                 "From [" & strTableName & "]" &
+                 " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')  " &
+                 " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 RunSql(SqlString)
             Else
                 SqlString = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   " &
-                 "Select AssesseeNo, DudecteePAN, DudecteeName,'Q3',ReturnType,SectionCode as SCode, DateOfCredit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '26Q' " &
-                 "From " & strTableName &
-                 " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')  " &
-                 " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                 "Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '26Q' " &
+                 "From `" & strTableName & "`" &
+                 " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')  " &
+                 " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 RunSql(SqlString)
             End If
         End If
 
         strStatus = ""
-        strTableName = "TDS_Form26QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
+        strTableName = "TDS_NonSalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text
         If sprStatus_Sheet1.Cells(3, 5).Value = True Then
             strStatus = "Revised"
         Else
@@ -292,24 +290,24 @@ Partial Public Class frmETDSReport
         If strStatus <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
                 SqlString = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   " &
-                         "Select AssesseeNo, DudecteePAN, DudecteeName,'Q4',ReturnType,SectionCode as SCode, DateOfCredit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '26Q' " &
-                         "From " & strTableName &
-                         " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')  " &
-                         " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                         "Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '26Q' " &
+                         "From [" & strTableName & "]" &
+                         " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')  " &
+                         " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 RunSql(SqlString)
             Else
                 SqlString = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   " &
-                         "Select AssesseeNo, DudecteePAN, DudecteeName,'Q4',ReturnType,SectionCode as SCode, DateOfCredit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '26Q' " &
-                         "From " & strTableName &
-                         " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')  " &
-                         " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                         "Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '26Q' " &
+                         "From `" & strTableName & "`" &
+                         " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')  " &
+                         " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 RunSql(SqlString)
             End If
         End If
 
         strStatus = ""
         ' 27Q has the same column layout as 26Q, and its status rows are 4 and 5.
-        strTableName = "TDS_Form27QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
+        strTableName = "TDS_NonResidentTDSTransaction_" & frmAssesseeIndex.cboFY.Text
         If sprStatus_Sheet1.Cells(5, 2).Value = True Then
             strStatus = "Revised"
         Else
@@ -321,23 +319,23 @@ Partial Public Class frmETDSReport
         If strStatus <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
                 SqlString = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   " &
-                             "Select AssesseeNo, DudecteePAN, DudecteeName,'Q1',ReturnType,SectionCode as SCode,DateOfCredit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '27Q' " &
-                             "From " & strTableName &
-                             " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')  " &
-                             " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                             "Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27Q' " &
+                             "From [" & strTableName & "]" &
+                             " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')  " &
+                             " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 RunSql(SqlString)
             Else
                 SqlString = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   " &
-                             "Select AssesseeNo, DudecteePAN, DudecteeName,'Q1',ReturnType,SectionCode as SCode,DateOfCredit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '27Q' " &
-                             "From " & strTableName &
-                             " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')  " &
-                             " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                             "Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27Q' " &
+                             "From `" & strTableName & "`" &
+                             " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')  " &
+                             " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 RunSql(SqlString)
             End If
         End If
 
         strStatus = ""
-        strTableName = "TDS_Form27QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
+        strTableName = "TDS_NonResidentTDSTransaction_" & frmAssesseeIndex.cboFY.Text
 
         If sprStatus_Sheet1.Cells(5, 3).Value = True Then
             strStatus = "Revised"
@@ -350,23 +348,23 @@ Partial Public Class frmETDSReport
         If strStatus <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
                 SqlString = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   " &
-                             "Select AssesseeNo, DudecteePAN, DudecteeName,'Q2',ReturnType,SectionCode as SCode, DateOfCredit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '27Q' " &
-                             "From " & strTableName &
-                             " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')  " &
-                             " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                             "Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27Q' " &
+                             "From [" & strTableName & "]" &
+                             " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')  " &
+                             " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 RunSql(SqlString)
             Else
                 SqlString = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   " &
-                             "Select AssesseeNo, DudecteePAN, DudecteeName,'Q2',ReturnType,SectionCode as SCode, DateOfCredit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '27Q' " &
-                             "From " & strTableName &
-                             " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')  " &
-                             " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                             "Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27Q' " &
+                             "From `" & strTableName & "`" &
+                             " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')  " &
+                             " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 RunSql(SqlString)
             End If
         End If
 
         strStatus = ""
-        strTableName = "TDS_Form27QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
+        strTableName = "TDS_NonResidentTDSTransaction_" & frmAssesseeIndex.cboFY.Text
         If sprStatus_Sheet1.Cells(5, 4).Value = True Then
             strStatus = "Revised"
         Else
@@ -378,23 +376,23 @@ Partial Public Class frmETDSReport
         If strStatus <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
                 SqlString = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   " &
-                             "Select AssesseeNo, DudecteePAN, DudecteeName,'Q3',ReturnType,SectionCode as SCode, DateOfCredit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '27Q' " &
-                             "From " & strTableName &
-                             " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')  " &
-                             " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                             "Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27Q' " &
+                             "From [" & strTableName & "]" &
+                             " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')  " &
+                             " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 RunSql(SqlString)
             Else
                 SqlString = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   " &
-                             "Select AssesseeNo, DudecteePAN, DudecteeName,'Q3',ReturnType,SectionCode as SCode, DateOfCredit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '27Q' " &
-                             "From " & strTableName &
-                             " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')  " &
-                             " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                             "Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27Q' " &
+                             "From `" & strTableName & "`" &
+                             " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')  " &
+                             " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 RunSql(SqlString)
             End If
         End If
 
         strStatus = ""
-        strTableName = "TDS_Form27QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
+        strTableName = "TDS_NonResidentTDSTransaction_" & frmAssesseeIndex.cboFY.Text
         If sprStatus_Sheet1.Cells(5, 5).Value = True Then
             strStatus = "Revised"
         Else
@@ -406,27 +404,27 @@ Partial Public Class frmETDSReport
         If strStatus <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
                 SqlString = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   " &
-                             "Select AssesseeNo, DudecteePAN, DudecteeName,'Q4',ReturnType,SectionCode as SCode,DateOfCredit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '27Q' " &
-                             "From " & strTableName &
-                             " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')  " &
-                             " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                             "Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27Q' " &
+                             "From [" & strTableName & "]" &
+                             " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')  " &
+                             " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 RunSql(SqlString)
             Else
                 SqlString = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   " &
-                             "Select AssesseeNo, DudecteePAN, DudecteeName,'Q4',ReturnType,SectionCode as SCode,DateOfCredit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '27Q' " &
-                             "From " & strTableName &
-                             " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "' And ifnull(UpdationMode,'') Not IN ('Delete')  " &
-                             " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                             "Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27Q' " &
+                             "From `" & strTableName & "`" &
+                             " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & strStatus & "' And ifnull(UpdationMode,'') Not IN ('Delete')  " &
+                             " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 RunSql(SqlString)
             End If
         End If
 
         strStatus = ""
-        ' 27EQ is collection rather than deduction. CollectionCode is stored as SectionCode,
-        ' DateOfDebit as PaymentDate and TotalTaxCollected as TotalTDSDeducted. This lets
+        ' 27EQ is collection rather than deduction. The collection code is stored as SectionCode,
+        ' the date as PaymentDate and the tax collected as TotalTDSDeducted. This lets
         ' collected and deducted amounts appear in one section listing. The status rows are 6 and
         ' 7.
-        strTableName = "TDS_Form27EQTCS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
+        strTableName = "TDS_NonSalaryTCSTransaction_" & frmAssesseeIndex.cboFY.Text
         If sprStatus_Sheet1.Cells(7, 2).Value = True Then
             strStatus = "Revised"
         Else
@@ -438,24 +436,24 @@ Partial Public Class frmETDSReport
         If strStatus <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
                 SqlString = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   " &
-                             "Select AssesseeNo, PartyPAN, PartyName,'Q1',ReturnType,CollectionCode as SCode, DateOfDebit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '27EQ' " &
-                             "From " & strTableName &
-                             " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')  " &
-                             " Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit"
+                             "Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27EQ' " &
+                             "From [" & strTableName & "]" &
+                             " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')  " &
+                             " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 RunSql(SqlString)
             Else
                 SqlString = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   " &
-                             "Select AssesseeNo, PartyPAN, PartyName,'Q1',ReturnType,CollectionCode as SCode, DateOfDebit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '27EQ' " &
-                             "From " & strTableName &
-                             " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')  " &
-                             " Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit"
+                             "Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27EQ' " &
+                             "From `" & strTableName & "`" &
+                             " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')  " &
+                             " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 RunSql(SqlString)
             End If
         End If
 
 
         strStatus = ""
-        strTableName = "TDS_Form27EQTCS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
+        strTableName = "TDS_NonSalaryTCSTransaction_" & frmAssesseeIndex.cboFY.Text
         If sprStatus_Sheet1.Cells(7, 3).Value = True Then
             strStatus = "Revised"
         Else
@@ -467,24 +465,24 @@ Partial Public Class frmETDSReport
         If strStatus <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
                 SqlString = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   " &
-                             "Select AssesseeNo, PartyPAN, PartyName,'Q2',ReturnType,CollectionCode as SCode,DateOfDebit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '27EQ' " &
-                             "From " & strTableName &
-                             " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')  " &
-                             " Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit"
+                             "Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27EQ' " &
+                             "From [" & strTableName & "]" &
+                             " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')  " &
+                             " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 RunSql(SqlString)
             Else
                 SqlString = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   " &
-                             "Select AssesseeNo, PartyPAN, PartyName,'Q2',ReturnType,CollectionCode as SCode,DateOfDebit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '27EQ' " &
-                             "From " & strTableName &
-                             " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')  " &
-                             " Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit"
+                             "Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27EQ' " &
+                             "From `" & strTableName & "`" &
+                             " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')  " &
+                             " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 RunSql(SqlString)
             End If
         End If
 
 
         strStatus = ""
-        strTableName = "TDS_Form27EQTCS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
+        strTableName = "TDS_NonSalaryTCSTransaction_" & frmAssesseeIndex.cboFY.Text
         If sprStatus_Sheet1.Cells(7, 4).Value = True Then
             strStatus = "Revised"
         Else
@@ -496,23 +494,23 @@ Partial Public Class frmETDSReport
         If strStatus <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
                 SqlString = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   " &
-                             "Select AssesseeNo, PartyPAN, PartyName,'Q3',ReturnType,CollectionCode as SCode,DateOfDebit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '27EQ' " &
-                             "From " & strTableName &
-                             " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')  " &
-                             " Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit"
+                             "Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27EQ' " &
+                             "From [" & strTableName & "]" &
+                             " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')  " &
+                             " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 RunSql(SqlString)
             Else
                 SqlString = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   " &
-                             "Select AssesseeNo, PartyPAN, PartyName,'Q3',ReturnType,CollectionCode as SCode,DateOfDebit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '27EQ' " &
-                             "From " & strTableName &
-                             " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')  " &
-                             " Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit"
+                             "Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27EQ' " &
+                             "From `" & strTableName & "`" &
+                             " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')  " &
+                             " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 RunSql(SqlString)
             End If
         End If
 
         strStatus = ""
-        strTableName = "TDS_Form27EQTCS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
+        strTableName = "TDS_NonSalaryTCSTransaction_" & frmAssesseeIndex.cboFY.Text
         If sprStatus_Sheet1.Cells(7, 5).Value = True Then
             strStatus = "Revised"
         Else
@@ -524,17 +522,17 @@ Partial Public Class frmETDSReport
         If strStatus <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
                 SqlString = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   " &
-                             "Select AssesseeNo, PartyPAN, PartyName,'Q4',ReturnType,CollectionCode as SCode, DateOfDebit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '27EQ' " &
-                             "From " & strTableName &
-                             " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')  " &
-                             " Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit"
+                             "Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27EQ' " &
+                             "From [" & strTableName & "]" &
+                             " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & strStatus & "' And Isnull(UpdationMode,'') Not IN ('Delete')  " &
+                             " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 RunSql(SqlString)
             Else
                 SqlString = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)   " &
-                             "Select AssesseeNo, PartyPAN, PartyName,'Q4',ReturnType,CollectionCode as SCode, DateOfDebit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '27EQ' " &
-                             "From " & strTableName &
-                             " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')  " &
-                             " Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit"
+                             "Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '27EQ' " &
+                             "From `" & strTableName & "`" &
+                             " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & strStatus & "' And Ifnull(UpdationMode,'') Not IN ('Delete')  " &
+                             " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 RunSql(SqlString)
             End If
         End If

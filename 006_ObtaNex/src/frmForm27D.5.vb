@@ -51,14 +51,14 @@ Partial Public Class frmForm27D
         strQuery = "Select Address1, Address2, Address3, Pin,Upper(PAN) as PAN1  from TDS_DeducteeDetails Where AssesseeNo = " & lblAssesseeNo.Text & " And FormNo ='27EQ' "
         dtAddress = Connect.GetTable(strQuery)
 
-        ' Hyphens in the financial year become underscores so the text can form part of a table
-        ' name, and the quarter text is appended as selected. The per-quarter tables are addressed
-        ' by these exact names.
-        strFile27D = "TDS_Form27EQTCS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_" & cboQuarter.Text
-        strChallanFile27D = "TDS_Form27EQChallan_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_" & cboQuarter.Text
+        ' The 27EQ return keeps its collections in the year's table (the year as it stands, so the
+        ' name is quoted), the quarter in its Quarter column, and its challans in
+        ' TDS_ComputationChallan, which the collections are tagged to by TagedChallanID.
+        strFile27D = If(blnIsMySql, "`", "[") & "TDS_NonSalaryTCSTransaction_" & frmAssesseeIndex.cboFY.Text & If(blnIsMySql, "`", "]")
+        strChallanFile27D = "TDS_ComputationChallan"
 
         ' Only the collection table is checked here.
-        If TaxPro_TDS.CheckTableExist(strFile27D) = False Then
+        If TaxPro_TDS.CheckTableExist(strFile27D.Trim("`"c, "["c, "]"c)) = False Then
             MsgBox("TDS Data Not Present for the Selected Quarter of the AY", vbInformation)
             Exit Sub
         End If
@@ -155,7 +155,7 @@ Partial Public Class frmForm27D
             End If
 
             'Party wise Data Read for Form27D Certificate Generation
-            strQuery = "Select Distinct PartyName, PartyPAN  From " & strFile27D & "  Where AssesseeNo = " & lblAssesseeNo.Text & "  And ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "' And UpdationMode Not IN ('Delete')  AND PartyPAN Not IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID') Order By PartyPAN "
+            strQuery = "Select Distinct DeducteeName As PartyName, PAN As PartyPAN  From " & strFile27D & "  Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter = '" & cboQuarter.Text & "'  And ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "' And COALESCE(UpdationMode,'') Not IN ('Delete')  AND PAN Not IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID') Order By PartyPAN "
 
             ' First pass: parties whose PAN is not empty and not one of the placeholder words,
             ' ordered by PAN so repeated PANs sit together.
@@ -272,9 +272,9 @@ Partial Public Class frmForm27D
                     ' aggregate without GROUP BY returns one row even when nothing matches, and
                     ' its NULL sums become 0. The collected total is written to the
                     ' TotalTaxDeducted column.
-                    strQuery = "Select Sum(TotalTaxCollected)as TotalTaxCollected, sum(TotalTaxDeposited) As TotalTaxDeposited" _
-                        & " From " & strFile27D & "  Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "' And UpdationMode <> 'Delete'" _
-                        & " And PartyPAN = '" & Replace(PartyPAN, "'", "''") & "'"
+                    strQuery = "Select Sum(TotalTDS)as TotalTaxCollected, sum(TotalTDS) As TotalTaxDeposited" _
+                        & " From " & strFile27D & "  Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter = '" & cboQuarter.Text & "' And ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "' And COALESCE(UpdationMode,'') <> 'Delete'" _
+                        & " And PAN = '" & Replace(PartyPAN, "'", "''") & "'"
                     If blnIsMySql = False Then
 
                         rsMain = Connect.GetReader(strQuery)
@@ -303,11 +303,11 @@ Partial Public Class frmForm27D
                     dtForm27D.Rows.Add(rowForm27D)
 
                     'Amount Paid And Section According To Payment SrNo.
-                    strQuery = "Select A.AmountOfPayment, A.CollectionCode, A.DateOfDebit" _
+                    strQuery = "Select A.AmountPaid As AmountOfPayment, A.ReturnSecCode As CollectionCode, A.PaymentDate As DateOfDebit" _
                         & " From " & strFile27D & " A Left Join " _
-                        & " (Select AssesseeNo,  ReturnType, SrNo From " & strChallanFile27D & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "'  ) B" _
-                        & " on A.AssesseeNo = B.AssesseeNo  and A.ReturnType = B.ReturnType And A.ChallanRowNo = B.SrNo" _
-                        & " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "' And PartyPAN = '" & Replace(PartyPAN, "'", "''") & "' And A.UpdationMode Not IN ('Delete') "
+                        & " (Select AssesseeNo,  ReturnType, ChallanID From " & strChallanFile27D & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "'  ) B" _
+                        & " on A.AssesseeNo = B.AssesseeNo  and A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID" _
+                        & " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter = '" & cboQuarter.Text & "' And A.ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "' And PAN = '" & Replace(PartyPAN, "'", "''") & "' And COALESCE(A.UpdationMode,'') Not IN ('Delete') "
                     ' The join selects no columns from B and, being a left join, drops no rows
                     ' from A, so every non-deleted collection row of the party is read.
                     If blnIsMySql = False Then
@@ -359,11 +359,11 @@ Partial Public Class frmForm27D
                     ' with NULL challan columns, and the DateOfChallan check below drops that
                     ' group. Amounts are summed per challan row, giving one line per challan per
                     ' party.
-                    strQuery = "Select A.ChallanRowNo ,  B.BankBranchCode, B.DateOfChallan , B.ChallanNo, sum(A.TotalTaxDeposited) as TotalTaxDeposited " _
+                    strQuery = "Select A.TagedChallanID ,  B.BSRCode As BankBranchCode, B.DateOfDeposit As DateOfChallan , B.ChallanNo, sum(A.TotalTDS) as TotalTaxDeposited " _
                          & " From " & strFile27D & " A Left Join " _
-                         & " (Select AssesseeNo,  ReturnType, SrNo, BankBranchCode, DateOfChallan, ChallanNo From " & strChallanFile27D & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "'  And Upper(Left(ModeOfDeposit,1)) = 'B'  ) B" _
-                         & " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType And A.ChallanRowNo = B.SrNo" _
-                         & " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.UpdationMode Not IN ('Delete')  And A.ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "' And PartyPAN = '" & Replace(PartyPAN, "'", "''") & "' Group By A.ChallanRowNo ,  B.BankBranchCode, B.DateOfChallan , B.ChallanNo"
+                         & " (Select AssesseeNo,  ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo From " & strChallanFile27D & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "'  And Upper(Left(ModeOfDeposite,1)) = 'B'  ) B" _
+                         & " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID" _
+                         & " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter = '" & cboQuarter.Text & "' And COALESCE(A.UpdationMode,'') Not IN ('Delete')  And A.ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "' And PAN = '" & Replace(PartyPAN, "'", "''") & "' Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo"
                     If blnIsMySql = False Then
                         ' The reader called rsAnxII fills dtAnxI here, and rsAnxI fills dtAnxII
                         ' further on, so the reader names are swapped relative to the tables they
@@ -408,11 +408,11 @@ Partial Public Class frmForm27D
                         rsAnxIIMySql.Close()
                     End If
 
-                    strQuery = "Select A.ChallanRowNo ,  B.BankBranchCode, B.DateOfChallan , B.ChallanNo, sum(A.TotalTaxDeposited) as TotalTaxDeposited " _
+                    strQuery = "Select A.TagedChallanID ,  B.BSRCode As BankBranchCode, B.DateOfDeposit As DateOfChallan , B.ChallanNo, sum(A.TotalTDS) as TotalTaxDeposited " _
                          & " From " & strFile27D & " A Left Join " _
-                         & " (Select AssesseeNo, ReturnType, SrNo, BankBranchCode, DateOfChallan, ChallanNo From " & strChallanFile27D & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "'  And (Upper(Left(ModeOfDeposit,1)) = 'C' or ModeOfDeposit IS NULL or Upper(ModeOfDeposit) = '' ) ) B" _
-                         & " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType And A.ChallanRowNo = B.SrNo" _
-                         & " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.UpdationMode Not IN ('Delete')  And A.ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "' And PartyPAN = '" & Replace(PartyPAN, "'", "''") & "' Group By A.ChallanRowNo ,  B.BankBranchCode, B.DateOfChallan , B.ChallanNo"
+                         & " (Select AssesseeNo, ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo From " & strChallanFile27D & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "'  And (Upper(Left(ModeOfDeposite,1)) = 'C' or ModeOfDeposite IS NULL or Upper(ModeOfDeposite) = '' ) ) B" _
+                         & " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID" _
+                         & " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter = '" & cboQuarter.Text & "' And COALESCE(A.UpdationMode,'') Not IN ('Delete')  And A.ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "' And PAN = '" & Replace(PartyPAN, "'", "''") & "' Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo"
                     If blnIsMySql = False Then
                         rsAnxI = Connect.GetReader(strQuery)
                         While rsAnxI.Read = True
@@ -453,7 +453,7 @@ Partial Public Class frmForm27D
             Next
 
             'Party wise Data Read for Form27D Certificate Generation
-            strQuery = "Select Distinct PartyName, PartyPAN From " & strFile27D & "  Where AssesseeNo = " & lblAssesseeNo.Text & "  And ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "' And UpdationMode Not IN ('Delete')  AND PartyPAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID') Order By PartyName"
+            strQuery = "Select Distinct DeducteeName As PartyName, PAN As PartyPAN From " & strFile27D & "  Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter = '" & cboQuarter.Text & "'  And ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "' And COALESCE(UpdationMode,'') Not IN ('Delete')  AND PAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID') Order By PartyName"
 
             ' Second pass: parties with an empty or placeholder PAN, ordered by name so repeated
             ' names sit together. It runs after the first pass, so its certificate IDs and auto
@@ -517,9 +517,9 @@ Partial Public Class frmForm27D
                     rowForm27D("ReceiptNumber") = txtReceiptNumber.Text
 
                     ' Here the totals and the child queries below match on PartyName, not PAN.
-                    strQuery = "Select Sum(TotalTaxCollected)as TotalTaxCollected, sum(TotalTaxDeposited) As TotalTaxDeposited" _
-                        & " From " & strFile27D & "  Where AssesseeNo = " & lblAssesseeNo.Text & "  And ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "' And UpdationMode <> 'Delete'" _
-                        & " And PartyName = '" & Replace(PartyName, "'", "''") & "'"
+                    strQuery = "Select Sum(TotalTDS)as TotalTaxCollected, sum(TotalTDS) As TotalTaxDeposited" _
+                        & " From " & strFile27D & "  Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter = '" & cboQuarter.Text & "'  And ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "' And COALESCE(UpdationMode,'') <> 'Delete'" _
+                        & " And DeducteeName = '" & Replace(PartyName, "'", "''") & "'"
                     If blnIsMySql = False Then
                         rsMain = Connect.GetReader(strQuery)
                         If rsMain.Read = True Then
@@ -544,11 +544,11 @@ Partial Public Class frmForm27D
                     dtForm27D.Rows.Add(rowForm27D)
 
                     'Amount Paid And Section According To Payment SrNo.
-                    strQuery = "Select A.AmountOfPayment, A.CollectionCode, A.DateOfDebit" _
+                    strQuery = "Select A.AmountPaid As AmountOfPayment, A.ReturnSecCode As CollectionCode, A.PaymentDate As DateOfDebit" _
                         & " From " & strFile27D & " A Left Join " _
-                        & " (Select AssesseeNo, ReturnType, SrNo From " & strChallanFile27D & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "'  ) B" _
-                        & " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType And A.ChallanRowNo = B.SrNo" _
-                        & " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "' And PartyName = '" & Replace(PartyName, "'", "''") & "' And A.UpdationMode Not IN ('Delete') "
+                        & " (Select AssesseeNo, ReturnType, ChallanID From " & strChallanFile27D & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "'  ) B" _
+                        & " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID" _
+                        & " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter = '" & cboQuarter.Text & "' And A.ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "' And DeducteeName = '" & Replace(PartyName, "'", "''") & "' And COALESCE(A.UpdationMode,'') Not IN ('Delete') "
                     If blnIsMySql = False Then
                         rsPayDetails = Connect.GetReader(strQuery)
                         ' Every row is added in this pass, including those without a debit date,
@@ -583,11 +583,11 @@ Partial Public Class frmForm27D
                         rsPayDetailsMySql.Close()
                     End If
 
-                    strQuery = "Select A.ChallanRowNo ,  B.BankBranchCode, B.DateOfChallan , B.ChallanNo, sum(A.TotalTaxDeposited) as TotalTaxDeposited " _
+                    strQuery = "Select A.TagedChallanID ,  B.BSRCode As BankBranchCode, B.DateOfDeposit As DateOfChallan , B.ChallanNo, sum(A.TotalTDS) as TotalTaxDeposited " _
                          & " From " & strFile27D & " A Left Join " _
-                         & " (Select AssesseeNo, ReturnType, BankBranchCode,SrNo, DateOfChallan, ChallanNo From " & strChallanFile27D & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "'  And Upper(Left(ModeOfDeposit,1)) = 'B'  ) B" _
-                         & " on A.AssesseeNo = B.AssesseeNo  and A.ReturnType = B.ReturnType And A.ChallanRowNo = B.SrNo" _
-                         & " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.UpdationMode Not IN ('Delete')  And A.ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "' And PartyName = '" & Replace(PartyName, "'", "''") & "' Group By A.ChallanRowNo ,  B.BankBranchCode, B.DateOfChallan , B.ChallanNo"
+                         & " (Select AssesseeNo, ReturnType, BSRCode,ChallanID, DateOfDeposit, ChallanNo From " & strChallanFile27D & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "'  And Upper(Left(ModeOfDeposite,1)) = 'B'  ) B" _
+                         & " on A.AssesseeNo = B.AssesseeNo  and A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID" _
+                         & " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter = '" & cboQuarter.Text & "' And COALESCE(A.UpdationMode,'') Not IN ('Delete')  And A.ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "' And DeducteeName = '" & Replace(PartyName, "'", "''") & "' Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo"
 
                     If blnIsMySql = False Then
                         rsAnxII = Connect.GetReader(strQuery)
@@ -625,11 +625,11 @@ Partial Public Class frmForm27D
                         rsAnxIIMySql.Close()
                     End If
 
-                    strQuery = "Select A.ChallanRowNo ,  B.BankBranchCode, B.DateOfChallan , B.ChallanNo, sum(A.TotalTaxDeposited) as TotalTaxDeposited " _
+                    strQuery = "Select A.TagedChallanID ,  B.BSRCode As BankBranchCode, B.DateOfDeposit As DateOfChallan , B.ChallanNo, sum(A.TotalTDS) as TotalTaxDeposited " _
                          & " From " & strFile27D & " A Left Join " _
-                         & " (Select AssesseeNo, ReturnType, BankBranchCode, SrNo, DateOfChallan, ChallanNo From " & strChallanFile27D & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "'  And (Upper(Left(ModeOfDeposit,1)) = 'C' or ModeOfDeposit IS NULL or Upper(ModeOfDeposit) = '' ) ) B" _
-                         & " on A.AssesseeNo = B.AssesseeNo  and A.ReturnType = B.ReturnType And A.ChallanRowNo = B.SrNo" _
-                         & " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.UpdationMode Not IN ('Delete')  And A.ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "' And PartyName = '" & Replace(PartyName, "'", "''") & "' Group By A.ChallanRowNo ,  B.BankBranchCode, B.DateOfChallan , B.ChallanNo"
+                         & " (Select AssesseeNo, ReturnType, BSRCode, ChallanID, DateOfDeposit, ChallanNo From " & strChallanFile27D & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "'  And (Upper(Left(ModeOfDeposite,1)) = 'C' or ModeOfDeposite IS NULL or Upper(ModeOfDeposite) = '' ) ) B" _
+                         & " on A.AssesseeNo = B.AssesseeNo  and A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID" _
+                         & " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter = '" & cboQuarter.Text & "' And COALESCE(A.UpdationMode,'') Not IN ('Delete')  And A.ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "' And DeducteeName = '" & Replace(PartyName, "'", "''") & "' Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo"
                     If blnIsMySql = False Then
                         rsAnxI = Connect.GetReader(strQuery)
                         While rsAnxI.Read = True

@@ -1,6 +1,7 @@
 ' Certificates from the software's data: Form 27D (TCS) generated from a 27EQ collection saved in the
 ' TCS computation (its F11), previewed through the report stand-in; the bulk PDF export is held back
-' in the unlicensed demo with the form's message.
+' in the unlicensed demo with the form's message. Also from the 27EQ return itself (Form 27D, From
+' 27EQ): its collections and challans as the return form saved them.
 Public Class CertificateTests
     <Fact>
     Public Sub Form27D_GeneratedFromTheTcsComputationAndPreviewed()
@@ -37,5 +38,36 @@ Public Class CertificateTests
         Ui.Messages.Clear()
         Ui.Run(Sub() Click(f, "btnBulkExport_Click"))
         Assert.Equal({"Bulk Export Facility available with licenced version of e-TDS Professional and e-TDS Corporate only"}, Ui.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub Form27D_GeneratedFromThe27EQReturn()
+        Dim no = NewAssessee()
+        Ui.Messages.Clear()
+        SaveQuarter("lbl27EQ1_Click", "frmNonSalaryTCS", 1000,
+                    Sub(sheet, fy)
+                        sheet.Cells(2, 1).Value = "SCRAP BUYER"
+                        sheet.Cells(0, 1).Value = "20/06/" & fy.Substring(0, 4)
+                        sheet.Cells(1, 1).Value = "20/06/" & fy.Substring(0, 4)
+                        sheet.Cells(3, 1).Value = "Scrap"
+                        sheet.Cells(4, 5).Value = "AAACS4321S"
+                        sheet.Cells(4, 1).Value = 120000
+                        sheet.Cells(5, 1).Value = 100000
+                        sheet.Cells(3, 3).Value = 1000
+                    End Sub)
+        ' Form 27D (main menu), from the 27EQ return of the first quarter.
+        Ui.Run(Sub() Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form27DToolStripMenuItem").PerformClick())
+        Dim f = OpenForm("frmForm27D")
+        LeavingInputBoxes(Sub()
+                              Field(Of RadioButton)(f, "rad27EQ").Checked = True
+                              Field(Of ComboBox)(f, "cboQuarter").Text = "Q1"
+                              Field(Of Control)(f, "txtReceiptNumber").Text = "123456789012345"
+                              Click(f, "btnGenerateCertificate_Click")
+                          End Sub)
+        Dim where = " Where AssesseeNo=" & no & " And CertificateID=(Select CertificateID From TDS_Form27D Where AssesseeNo=" & no & " And CertificateGeneratedFrom='27EQ')"
+        Assert.Equal("SCRAP BUYER", CStr(Sql("Select DeducteeName From TDS_Form27D Where AssesseeNo=" & no & " And CertificateGeneratedFrom='27EQ'")))
+        Assert.Equal("1000", CStr(Sql("Select TotalTaxDeducted From TDS_Form27D Where AssesseeNo=" & no & " And CertificateGeneratedFrom='27EQ'")))
+        Assert.Equal("100000", CStr(Sql("Select AmountPaid From TDS_Form27D_PaymentSummary" & where)))
+        Assert.Equal("0510001", CStr(Sql("Select BankBranchCode From TDS_Form27D_AnnexureII" & where)))
     End Sub
 End Class

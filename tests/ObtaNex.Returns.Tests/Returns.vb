@@ -32,51 +32,67 @@ Public Module Returns
     End Function
 
     ''' <summary>
-    ''' A 26Q first quarter (Original) entered through its form from the client list: two deductee
-    ''' rows of SUPPLIER ONE (194C, 50000 with 6000 tax and 30000 with 1500 tax), a challan prepared
-    ''' for them (right-click menu), then its deposit of 10000 typed in (bank 0510001, challan
-    ''' 00017) and saved. Returns the year of the return.
+    ''' A first quarter (Original) entered through its return form, opened by the client list's
+    ''' label: the given deductee rows saved one by one, a challan prepared for them (the grid's
+    ''' right-click menu), then its deposit typed in (bank 0510001, challan 00017) and saved.
+    ''' Returns the form.
+    ''' </summary>
+    Public Function SaveQuarter(label As String, form As String, deposit As Integer, ParamArray rows() As Action(Of FarPoint.Win.Spread.SheetView, String)) As Form
+        Ui.Run(Sub() Click(List(), label))
+        Dim f = OpenForm(form)
+        Dim fy = Ui.Run(Function() Field(Of Control)(f, "lblFY").Text)
+        LeavingInputBoxes(Sub()
+                              For Each row In rows
+                                  row(Field(Of FarPoint.Win.Spread.SheetView)(f, "sprEntry_Sheet1"), fy)
+                                  Click(f, "btnF5_Click")
+                              Next
+                              Click(f, "btnF6_Click")
+                              Click(f, "PrepareChallanForAllRecordToolStripMenuItem_Click")
+                              Dim ch = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprChallan_Sheet1")
+                              ch.Cells(0, 4).Value = deposit
+                              ch.Cells(0, 10).Value = deposit
+                              ch.Cells(0, 12).Value = "0510001"
+                              ch.Cells(0, 13).Value = "00017"
+                              ch.Cells(0, 14).Value = "07/07/" & fy.Substring(0, 4)
+                              Click(f, "btnF4_Click")
+                          End Sub)
+        Return f
+    End Function
+
+    ''' <summary>
+    ''' A 26Q first quarter saved through its form: SUPPLIER ONE (194C) paid 50000 with 6000 tax and
+    ''' 30000 with 1500 tax, a challan of 10000 tax for both. Returns the year of the return.
     ''' </summary>
     Public Function Save26QQuarter() As String
-        Ui.Run(Sub() Click(List(), "lbl26Q1_Click"))
-        Dim f = OpenForm("frmNonSalaryTDS")
-        Dim fy = Ui.Run(Function() Field(Of Control)(f, "lblFY").Text)
+        Dim rows = {({50000, 6000}), ({30000, 1500})}.Select(
+            Function(a) New Action(Of FarPoint.Win.Spread.SheetView, String)(
+                Sub(sheet, fy)
+                    sheet.Cells(2, 1).Value = "SUPPLIER ONE"
+                    sheet.Cells(4, 5).Value = "AAAPS1234S"
+                    sheet.Cells(0, 1).Value = "15/05/" & fy.Substring(0, 4)
+                    sheet.Cells(1, 1).Value = "15/05/" & fy.Substring(0, 4)
+                    sheet.Cells(3, 1).Value = "Payment of contractors and sub contractors u/s -194C"
+                    sheet.Cells(4, 1).Value = a(0)
+                    sheet.Cells(3, 3).Value = a(1)
+                End Sub))
+        Dim f = SaveQuarter("lbl26Q1_Click", "frmNonSalaryTDS", 10000, rows.ToArray())
+        Return Ui.Run(Function() Field(Of Control)(f, "lblFY").Text)
+    End Function
+
+    ''' <summary>Runs the action on the UI thread; an input box it opens is closed, left at its default.</summary>
+    Public Sub LeavingInputBoxes(action As Action)
         Dim before = Ui.DialogHandler
-        ' The challan date asked for (an input box) is left at its default, today.
         Ui.DialogHandler = Function(d As Form)
                                If Not d.Controls.Cast(Of Control)().Any(Function(c) TypeOf c Is TextBox) Then Return before(d)
                                d.Close()
                                Return True
                            End Function
         Try
-            Ui.Run(Sub()
-                       For Each row In {({50000, 6000}), ({30000, 1500})}
-                           Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprEntry_Sheet1")
-                           sheet.Cells(2, 1).Value = "SUPPLIER ONE"
-                           sheet.Cells(4, 5).Value = "AAAPS1234S"
-                           sheet.Cells(0, 1).Value = "15/05/" & fy.Substring(0, 4)
-                           sheet.Cells(1, 1).Value = "15/05/" & fy.Substring(0, 4)
-                           sheet.Cells(3, 1).Value = "Payment of contractors and sub contractors u/s -194C"
-                           sheet.Cells(4, 1).Value = row(0)
-                           sheet.Cells(3, 3).Value = row(1)
-                           Click(f, "btnF5_Click")
-                       Next
-                       Click(f, "btnF6_Click")
-                       Click(f, "PrepareChallanForAllRecordToolStripMenuItem_Click")
-                       Dim ch = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprChallan_Sheet1")
-                       ch.Cells(0, 4).Value = 10000
-                       ch.Cells(0, 10).Value = 10000
-                       ch.Cells(0, 12).Value = "0510001"
-                       ch.Cells(0, 13).Value = "00017"
-                       ch.Cells(0, 14).Value = "07/06/" & fy.Substring(0, 4)
-                       ch.Cells(0, 15).Value = "200"
-                       Click(f, "btnF4_Click")
-                   End Sub)
+            Ui.Run(action)
         Finally
             Ui.DialogHandler = before
         End Try
-        Return fy
-    End Function
+    End Sub
 
     ''' <summary>The open child window of the main form whose class is named so.</summary>
     Public Function OpenForm(typeName As String) As Form
