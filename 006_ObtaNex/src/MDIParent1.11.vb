@@ -59,10 +59,10 @@ Partial Public Class MDIParent1
                 ' only read values that are already set.
                 frmForm24QFY201819New.lblAssesseeNo.Text = lnAssesseeNo
                 frmForm24QFY201819New.lblOldAssesseeNo.Text = frmAssesseeIndex.lblOldAssesseeNo.Text
-                ' Selecting index 0 requires cboPANList to hold at least one item. On an empty
-                ' list the ComboBox throws ArgumentOutOfRangeException.
-                frmForm24QFY201819New.cboPANList.SelectedIndex = 0
                 frmForm24QFY201819New.Show()
+                ' Selecting index 0 requires cboPANList to hold at least one item. The list is
+                ' filled in Load, so the item is selected after Show().
+                frmForm24QFY201819New.cboPANList.SelectedIndex = 0
                 frmForm24QFY201819New.BringToFront()
             ElseIf strSecurityLevel = "No" Or strSecurityLevel = "" Then
 
@@ -73,8 +73,8 @@ Partial Public Class MDIParent1
                 frmForm24QFY201819New.MdiParent = Me
                 frmForm24QFY201819New.lblAssesseeNo.Text = lnAssesseeNo
                 frmForm24QFY201819New.lblOldAssesseeNo.Text = frmAssesseeIndex.lblOldAssesseeNo.Text
-                frmForm24QFY201819New.cboPANList.SelectedIndex = 0
                 frmForm24QFY201819New.Show()
+                frmForm24QFY201819New.cboPANList.SelectedIndex = 0
                 frmForm24QFY201819New.BringToFront()
                 ' Buttons are disabled after Show(), so this overrides any Enabled state the form
                 ' sets during Load. If these lines moved before Show(), Load could re-enable them.
@@ -124,16 +124,16 @@ Partial Public Class MDIParent1
                 frmForm24QFY201819New.MdiParent = Me
                 frmForm24QFY201819New.lblAssesseeNo.Text = lnAssesseeNo
                 frmForm24QFY201819New.lblOldAssesseeNo.Text = frmAssesseeIndex.lblOldAssesseeNo.Text
-                frmForm24QFY201819New.cboPANList.SelectedIndex = 0
                 frmForm24QFY201819New.Show()
+                frmForm24QFY201819New.cboPANList.SelectedIndex = 0
                 frmForm24QFY201819New.BringToFront()
             End If
         Else
             frmForm24QFY201819New.MdiParent = Me
             frmForm24QFY201819New.lblAssesseeNo.Text = lnAssesseeNo
             frmForm24QFY201819New.lblOldAssesseeNo.Text = frmAssesseeIndex.lblOldAssesseeNo.Text
-            frmForm24QFY201819New.cboPANList.SelectedIndex = 0
             frmForm24QFY201819New.Show()
+            frmForm24QFY201819New.cboPANList.SelectedIndex = 0
             frmForm24QFY201819New.BringToFront()
         End If
 

@@ -28,18 +28,17 @@ Partial Public Class MDIParent1
                     frmForm24QNew.MdiParent = Me
                     frmForm24QNew.lblAssesseeNo.Text = lnAssesseeNo
                     frmForm24QNew.lblOldAssesseeNo.Text = frmAssesseeIndex.lblOldAssesseeNo.Text
-                    ' Setting SelectedIndex to 0 throws if cboPANList has no items, so the list
-                    ' must already be filled at this point. It is set before Show so the form
-                    ' opens on the first entry.
-                    frmForm24QNew.cboPANList.SelectedIndex = 0
                     frmForm24QNew.Show()
+                    ' Setting SelectedIndex to 0 throws if cboPANList has no items. The list is
+                    ' filled in Load, so the first entry is selected after Show.
+                    frmForm24QNew.cboPANList.SelectedIndex = 0
                     frmForm24QNew.BringToFront()
                 Else
                     frmForm24Q.MdiParent = Me
                     frmForm24Q.lblAssesseeNo.Text = lnAssesseeNo
                     frmForm24Q.lblOldAssesseeNo.Text = frmAssesseeIndex.lblOldAssesseeNo.Text
-                    frmForm24Q.cboPANList.SelectedIndex = 0
                     frmForm24Q.Show()
+                    frmForm24Q.cboPANList.SelectedIndex = 0
                     frmForm24Q.BringToFront()
                 End If
             ElseIf strModulePermission = "No" OrElse strModulePermission = "" Then
@@ -51,8 +50,8 @@ Partial Public Class MDIParent1
                     frmForm24QNew.MdiParent = Me
                     frmForm24QNew.lblAssesseeNo.Text = lnAssesseeNo
                     frmForm24QNew.lblOldAssesseeNo.Text = frmAssesseeIndex.lblOldAssesseeNo.Text
-                    frmForm24QNew.cboPANList.SelectedIndex = 0
                     frmForm24QNew.Show()
+                    frmForm24QNew.cboPANList.SelectedIndex = 0
                     frmForm24QNew.BringToFront()
 
 
@@ -108,8 +107,8 @@ Partial Public Class MDIParent1
                     frmForm24Q.MdiParent = Me
                     frmForm24Q.lblAssesseeNo.Text = lnAssesseeNo
                     frmForm24Q.lblOldAssesseeNo.Text = frmAssesseeIndex.lblOldAssesseeNo.Text
-                    frmForm24Q.cboPANList.SelectedIndex = 0
                     frmForm24Q.Show()
+                    frmForm24Q.cboPANList.SelectedIndex = 0
                     frmForm24Q.BringToFront()
 
 
@@ -165,15 +164,15 @@ Partial Public Class MDIParent1
                     frmForm24QNew.MdiParent = Me
                     frmForm24QNew.lblAssesseeNo.Text = lnAssesseeNo
                     frmForm24QNew.lblOldAssesseeNo.Text = frmAssesseeIndex.lblOldAssesseeNo.Text
-                    frmForm24QNew.cboPANList.SelectedIndex = 0
                     frmForm24QNew.Show()
+                    frmForm24QNew.cboPANList.SelectedIndex = 0
                     frmForm24QNew.BringToFront()
                 Else
                     frmForm24Q.MdiParent = Me
                     frmForm24Q.lblAssesseeNo.Text = lnAssesseeNo
                     frmForm24Q.lblOldAssesseeNo.Text = frmAssesseeIndex.lblOldAssesseeNo.Text
-                    frmForm24Q.cboPANList.SelectedIndex = 0
                     frmForm24Q.Show()
+                    frmForm24Q.cboPANList.SelectedIndex = 0
                     frmForm24Q.BringToFront()
                 End If
 
@@ -185,15 +184,15 @@ Partial Public Class MDIParent1
                 frmForm24QNew.MdiParent = Me
                 frmForm24QNew.lblAssesseeNo.Text = lnAssesseeNo
                 frmForm24QNew.lblOldAssesseeNo.Text = frmAssesseeIndex.lblOldAssesseeNo.Text
-                frmForm24QNew.cboPANList.SelectedIndex = 0
                 frmForm24QNew.Show()
+                frmForm24QNew.cboPANList.SelectedIndex = 0
                 frmForm24QNew.BringToFront()
             Else
                 frmForm24Q.MdiParent = Me
                 frmForm24Q.lblAssesseeNo.Text = lnAssesseeNo
                 frmForm24Q.lblOldAssesseeNo.Text = frmAssesseeIndex.lblOldAssesseeNo.Text
-                frmForm24Q.cboPANList.SelectedIndex = 0
                 frmForm24Q.Show()
+                frmForm24Q.cboPANList.SelectedIndex = 0
                 frmForm24Q.BringToFront()
             End If
         End If

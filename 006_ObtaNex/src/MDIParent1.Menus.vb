@@ -64,6 +64,7 @@ Partial Public Class MDIParent1
     End Sub
 
     Public Sub TDSCPCQuickLinksToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles TDSCPCQuickLinksToolStripMenuItem.Click
+        frmTDSCPCQuickLinks.lblAssesseeNo.Text = lnAssesseeNo
         ShowChild(frmTDSCPCQuickLinks)
     End Sub
 

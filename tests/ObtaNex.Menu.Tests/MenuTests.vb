@@ -43,6 +43,8 @@ Public Class MenuTests
             {"Form27DToolStripMenuItem", "frmForm27D"},
             {"Form27EQToolStripMenuItem", "frmNonSalaryTCS"},
             {"ReportsToolStripMenuItem", "frmETDSReport"},
+            {"Form24QNewFY201819ToolStripMenuItem7", "frmSalaryTDSComputation"},
+            {"Form24QToolStripMenuItem", "frmSalaryTDSComputation"},
             {"NSDLQuickLinksToolStripMenuItem", "frmNSDLQuickLinks"},
             {"TDSCPCQuickLinksToolStripMenuItem", "frmTDSCPCQuickLinks"},
             {"PANFormToolStripMenuItem", "frmForm49A"},
@@ -61,6 +63,22 @@ Public Class MenuTests
             Ui.Run(Sub() opened(0).Close())
         Next
         Assert.Equal(no, CStr(GlobalValue("lnAssesseeNo")))
+    End Sub
+
+    <Fact>
+    Public Sub TdsCpcQuickLinks_OpensForTheChosenAssesseeWithoutAnError()
+        Dim no = TheAssessee()
+        Ui.Messages.Clear()
+        Ui.Run(Sub() Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "TDSCPCQuickLinksToolStripMenuItem").PerformClick())
+        Ui.Pump(200)
+        Dim shown = Ui.Run(Function()
+                               Dim f = OpenForms("frmTDSCPCQuickLinks").Single()
+                               Dim text = Field(Of Control)(f, "lblAssesseeNo").Text
+                               f.Close()
+                               Return text
+                           End Function)
+        Assert.True(Ui.Messages.Count = 0, String.Join(" | ", Ui.Messages))
+        Assert.Equal(no, shown)
     End Sub
 
     <Fact>
