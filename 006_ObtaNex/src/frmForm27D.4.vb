@@ -39,7 +39,7 @@ Partial Public Class frmForm27D
         CheckDatabaseConnection()
 
         rstForm27D = GetTable(strSqlSelect)
-        UpdateDataSet(strSqlSelect, rstForm27D)
+        Dim strSqlForm27D As String = strSqlSelect
 
         Dim rowform27D As DataRow
 
@@ -135,6 +135,7 @@ Partial Public Class frmForm27D
         If blnIsNewRecord Then
             rstForm27D.Rows.Add(rowform27D)
         End If
+        UpdateDataSet(strSqlForm27D, rstForm27D)
 
         Dim rstAnnexureI As New DataTable
         ' The annexure rows are replaced as a whole. A new record already has its new ID at this

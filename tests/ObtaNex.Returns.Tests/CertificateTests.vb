@@ -1,6 +1,7 @@
 ' Certificates from the software's data: Form 27D (TCS) generated from a 27EQ collection saved in the
 ' TCS computation (its F11), previewed through the report stand-in; the bulk PDF export is held back
-' in the unlicensed demo with the form's message.
+' in the unlicensed demo with the form's message. Certificates prepared by hand are saved apart and
+' previewed together.
 Public Class CertificateTests
     <Fact>
     Public Sub Form27D_GeneratedFromTheTcsComputationAndPreviewed()
@@ -37,5 +38,34 @@ Public Class CertificateTests
         Ui.Messages.Clear()
         Ui.Run(Sub() Click(f, "btnBulkExport_Click"))
         Assert.Equal({"Bulk Export Facility available with licenced version of e-TDS Professional and e-TDS Corporate only"}, Ui.Messages)
+    End Sub
+
+    <Fact>
+    Public Sub Form27D_TwoManualCertificatesSavedApartAndPreviewed()
+        Dim no = NewAssessee()
+        Ui.Run(Sub() Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form27DToolStripMenuItem").PerformClick())
+        Dim f = OpenForm("frmForm27D")
+        Ui.Messages.Clear()
+        Ui.Run(Sub()
+                   Field(Of RadioButton)(f, "radManual").Checked = True
+                   For Each buyer In {"FIRST BUYER", "SECOND BUYER"}
+                       Click(f, "btnGenerateCertificate_Click")
+                       Field(Of Control)(f, "txtDeducteeName").Text = buyer
+                       Field(Of Control)(f, "txtTotalTaxDeducted").Text = "1000"
+                       Click(f, "btnSave_Click")
+                   Next
+               End Sub)
+        Assert.True(Ui.Messages.Count = 0, String.Join(" | ", Ui.Messages))
+        Assert.Equal(2L, CLng(Sql("Select Count(Distinct CertificateID) From TDS_Form27D Where AssesseeNo=" & no & " And CertificateGeneratedFrom='Others'")))
+        ' The report is given both certificates (the stand-in keeps its data tables).
+        Dim names = Ui.Run(Function()
+                               Click(f, "btnPreview_Click")
+                               Dim rpt = Field(Of Object)(DefaultForm("frmPreview"), "CrystalReportViewer1").ReportSource
+                               Dim tables = CType(Field(Of Object)(rpt, "_tables"), List(Of DataTable))
+                               DefaultForm("frmPreview").Close()
+                               f.Close()
+                               Return tables(0).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("DeducteeName"))).ToArray()
+                           End Function)
+        Assert.Equal({"FIRST BUYER", "SECOND BUYER"}, names)
     End Sub
 End Class
