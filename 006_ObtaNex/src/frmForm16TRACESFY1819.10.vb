@@ -94,16 +94,14 @@ Partial Public Class frmForm16TRACESFY1819
         End If
 
 
-        ' drCertInfo is set only when this line began a new certificate. So the certificate row is
-        ' added once, with the totals as they stand at that point.
-        If Not drCertInfo Is Nothing Then
-            drCertInfo("TotalTDSDeducted") = System.Math.Round(dblTotalDeducted, 0)
-            drCertInfo("TotalTDSDeposited") = System.Math.Round(dblTotalDeposited, 0)
-            ' The words are built from the unrounded deducted total, while the two total columns
-            ' above are rounded to whole units.
-            drCertInfo("AmtToWord") = AmtToWords(dblTotalDeducted)
-            dt16Info.Rows.Add(drCertInfo)
-        End If
+        ' drCertInfo is set only when this line began a new certificate: its row is added once,
+        ' and the later lines of the certificate update the totals on that row, the last added.
+        If drCertInfo Is Nothing Then drCertInfo = dt16Info.Rows(dt16Info.Rows.Count - 1) Else dt16Info.Rows.Add(drCertInfo)
+        drCertInfo("TotalTDSDeducted") = System.Math.Round(dblTotalDeducted, 0)
+        drCertInfo("TotalTDSDeposited") = System.Math.Round(dblTotalDeposited, 0)
+        ' The words are built from the unrounded deducted total, while the two total columns
+        ' above are rounded to whole units.
+        drCertInfo("AmtToWord") = AmtToWords(dblTotalDeducted)
 
         Dim dr16Annexure As DataRow
         ' An Annexure II row is written only when the challan serial (field 24) is present. Lines
