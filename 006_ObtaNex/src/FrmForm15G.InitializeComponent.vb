@@ -367,6 +367,7 @@ Partial Class FrmForm15G
         Me.txtLatestAY.Name = "txtLatestAY"
         Me.Label84.AutoSize = True
         Me.Label84.Name = "Label84"
+        Me.cboAssessedToTax.Items.AddRange(New Object() {"Yes", "No"})
         Me.cboAssessedToTax.Name = "cboAssessedToTax"
         Me.Label83.AutoSize = True
         Me.Label83.Name = "Label83"

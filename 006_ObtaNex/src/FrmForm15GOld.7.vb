@@ -217,6 +217,7 @@ Partial Public Class FrmForm15GOld
         ' The button is disabled so a second click can't start another save while this one runs.
         ' Both the success path and the error path reach L0, which always enables it again.
         btnSave.Enabled = False
+        Dim blnNewRecord As Boolean = (lblID.Text = "" Or lblID.Text = "-1")
         ' The header row is saved first and the schedules follow in a fixed order. An error in any
         ' step jumps to L1, so the later schedules are not saved and the success message is not
         ' shown.
@@ -226,9 +227,9 @@ Partial Public Class FrmForm15GOld
         SaveForm15GSums()
         SaveForm15GUnits()
         SaveForm15GAccounts()
-        ' An empty or "-1" ID marks a form that was new before this save. The list is reloaded,
-        ' and the last entry is taken to be the form just saved.
-        If lblID.Text = "" Or lblID.Text = "-1" Then
+        ' An empty or "-1" ID marked a form that was new before this save (SaveForm15G has set
+        ' lblID since). The list is reloaded, and the last entry is taken to be the form just saved.
+        If blnNewRecord Then
             FillCombo()
             cboSavedList.SelectedIndex = cboSavedList.Items.Count - 1
         End If

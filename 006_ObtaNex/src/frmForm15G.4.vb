@@ -107,8 +107,8 @@ ErrHandler:
     End Sub
 
     ''' <summary>
-    ''' Clears only the declarant's details, income fields, txtName and txtPlace. txtDate, the
-    ''' verification year boxes and the payer's acknowledgement fields keep their text.
+    ''' Clears only the declarant's details, income fields and grid, txtName and txtPlace. txtDate,
+    ''' the verification year boxes and the payer's acknowledgement fields keep their text.
     ''' </summary>
     Private Sub ResetForm()
         txtNameOfAssessee.Text = ""
@@ -135,6 +135,7 @@ ErrHandler:
         txtForm15GAgrIncome.Text = ""
         txtName.Text = ""
         txtPlace.Text = ""
+        sprIncome_Sheet1.ClearRange(0, 0, sprIncome_Sheet1.RowCount, sprIncome_Sheet1.ColumnCount, True)
     End Sub
 
     ''' <summary>

@@ -1,5 +1,6 @@
 ' Job 1: Forms 15G and 15H, new and old, from the main window's menu: filled for the selected
-' assessee, saved to their tables, and previewed through the report stand-in.
+' assessee, saved to their tables, and previewed through the report stand-in. A second declarant
+' keeps its own income; the old form's saved list shows the declaration just saved.
 Public Class Form15GHTests
     <Theory>
     <InlineData("Form15GToolStripMenuItem_Click", "FrmForm15G", "txtPAN", "TDS_Form15GNew", "txtCPAN")>
@@ -22,5 +23,48 @@ Public Class Form15GHTests
         Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error"))
         CloseForm("frmPreview")
         CloseForm(form)
+    End Sub
+
+    <Fact>
+    Public Sub Form15G_TwoDeclarantsSavedOneAfterTheOther_KeepTheirIncomes()
+        Dim no = TheAssessee()
+        Dim f = OpenByMenu("Form15GToolStripMenuItem_Click", "FrmForm15G")
+        Dim stamp = (DateTime.Now.Ticks Mod 10000).ToString("0000")
+        Dim declarants = {("ABCPG" & stamp & "G", 12000), ("ABCPH" & stamp & "H", 34000)}
+        Ui.Run(Sub()
+                   For Each d In declarants
+                       Click(f, "btnNew_Click")
+                       SetText(f, "txtPAN", d.Item1)
+                       Field(Of ComboBox)(f, "cboAssessedToTax").SelectedIndex = 1
+                       Dim income = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprIncome_Sheet1")
+                       income.Cells(0, 1).Text = "SB-" & d.Item1
+                       income.Cells(0, 2).Text = "Interest"
+                       income.Cells(0, 3).Text = "194A"
+                       income.Cells(0, 4).Value = d.Item2
+                       Click(f, "btnSave_Click")
+                   Next
+               End Sub)
+        Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error"))
+        For Each d In declarants
+            Assert.Equal(CDbl(d.Item2), CDbl(Sql("Select Sum(AmountOfIncome) from TDS_Form15GIncome where AssesseeNo=" & no & " and PAN='" & d.Item1 & "'")))
+            Assert.Equal("No", CStr(Sql("Select WhetherAssessedToTax from TDS_Form15GNew where AssesseeNo=" & no & " and PAN='" & d.Item1 & "'")))
+        Next
+        CloseForm("FrmForm15G")
+    End Sub
+
+    <Fact>
+    Public Sub Form15GOld_SavedDeclaration_IsChosenInTheSavedList()
+        TheAssessee()
+        Dim f = OpenByMenu("Form15GOldToolStripMenuItem_Click", "FrmForm15GOld")
+        Dim pan = "ABCPK" & (DateTime.Now.Ticks Mod 10000).ToString("0000") & "K"
+        Dim listed = Ui.Run(Function()
+                                Click(f, "btnNew_Click")
+                                SetText(f, "txtNameOfAssessee", "OLD DECLARANT")
+                                SetText(f, "txtPAN", pan)
+                                Click(f, "btnSave_Click")
+                                Return Field(Of ComboBox)(f, "cboSavedList").Text
+                            End Function)
+        Assert.Equal("OLD DECLARANT - " & pan, listed)
+        CloseForm("FrmForm15GOld")
     End Sub
 End Class
