@@ -897,6 +897,7 @@ Partial Class frmForm13
         Me.grpAnnexureII.Size = New System.Drawing.Size(1156, 421)
         Me.grpAnnexureII.TabIndex = 485
         Me.grpAnnexureII.TabStop = False
+        Me.grpAnnexureII.Visible = False
         '
         'sprTCSScheduleI
         '

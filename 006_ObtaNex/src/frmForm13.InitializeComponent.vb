@@ -1,5 +1,7 @@
-' Part 1 of the layout did not come with the form: it creates the controls that parts 2-5
-' (InitializeComponentPart2 ... Part5) place and set, then runs those parts in order.
+' Part 1 of the layout did not come with the form: it creates the controls, sets the panels and group
+' boxes that hold them (the header Panel1 with the year, TDS/TCS choice, margins and buttons; the
+' scrolling Panel2 with the form's body; Annexure I's group) and the header's own controls, then
+' runs parts 2-5 (InitializeComponentPart2 ... Part5), which place and set the rest.
 Partial Class frmForm13
 
     <System.Diagnostics.DebuggerStepThrough()>
@@ -190,7 +192,380 @@ Partial Class frmForm13
         Me.txtLeft = New System.Windows.Forms.TextBox()
         Me.Label58 = New System.Windows.Forms.Label()
         Me.Label59 = New System.Windows.Forms.Label()
+        Me.Panel1.SuspendLayout()
+        Me.GroupBox2.SuspendLayout()
+        Me.Panel2.SuspendLayout()
+        Me.grpCollection.SuspendLayout()
+        Me.grpAnnI.SuspendLayout()
         Me.SuspendLayout()
+        '
+        'Panel1
+        '
+        Me.Panel1.BackColor = System.Drawing.Color.Transparent
+        Me.Panel1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Panel1.Controls.Add(Me.lblAssesseeNo)
+        Me.Panel1.Controls.Add(Me.GroupBox2)
+        Me.Panel1.Controls.Add(Me.radTCS)
+        Me.Panel1.Controls.Add(Me.radTDS)
+        Me.Panel1.Controls.Add(Me.Label3)
+        Me.Panel1.Controls.Add(Me.Label106)
+        Me.Panel1.Controls.Add(Me.Label1)
+        Me.Panel1.Controls.Add(Me.Label8)
+        Me.Panel1.Controls.Add(Me.cboAssessmentYear)
+        Me.Panel1.Controls.Add(Me.btnClose)
+        Me.Panel1.Controls.Add(Me.btnPrint)
+        Me.Panel1.Controls.Add(Me.btnPreview)
+        Me.Panel1.Controls.Add(Me.btnSave)
+        Me.Panel1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Panel1.Location = New System.Drawing.Point(0, 0)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(1224, 104)
+        Me.Panel1.TabIndex = 0
+        '
+        'lblAssesseeNo
+        '
+        Me.lblAssesseeNo.AutoSize = True
+        Me.lblAssesseeNo.BackColor = System.Drawing.Color.Transparent
+        Me.lblAssesseeNo.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblAssesseeNo.Location = New System.Drawing.Point(1000, 44)
+        Me.lblAssesseeNo.Name = "lblAssesseeNo"
+        Me.lblAssesseeNo.Size = New System.Drawing.Size(36, 17)
+        Me.lblAssesseeNo.TabIndex = 12
+        Me.lblAssesseeNo.Text = "ANo"
+        Me.lblAssesseeNo.Visible = False
+        '
+        'GroupBox2
+        '
+        Me.GroupBox2.BackColor = System.Drawing.Color.Transparent
+        Me.GroupBox2.Controls.Add(Me.txtTop)
+        Me.GroupBox2.Controls.Add(Me.txtLeft)
+        Me.GroupBox2.Controls.Add(Me.Label58)
+        Me.GroupBox2.Controls.Add(Me.Label59)
+        Me.GroupBox2.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GroupBox2.Location = New System.Drawing.Point(262, 2)
+        Me.GroupBox2.Name = "GroupBox2"
+        Me.GroupBox2.Size = New System.Drawing.Size(200, 50)
+        Me.GroupBox2.TabIndex = 3
+        Me.GroupBox2.TabStop = False
+        Me.GroupBox2.Text = "Margin  (in mm)"
+        '
+        'txtTop
+        '
+        Me.txtTop.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtTop.Location = New System.Drawing.Point(148, 20)
+        Me.txtTop.Name = "txtTop"
+        Me.txtTop.Size = New System.Drawing.Size(44, 24)
+        Me.txtTop.TabIndex = 1
+        '
+        'txtLeft
+        '
+        Me.txtLeft.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtLeft.Location = New System.Drawing.Point(48, 20)
+        Me.txtLeft.Name = "txtLeft"
+        Me.txtLeft.Size = New System.Drawing.Size(44, 24)
+        Me.txtLeft.TabIndex = 0
+        '
+        'Label58
+        '
+        Me.Label58.AutoSize = True
+        Me.Label58.BackColor = System.Drawing.Color.Transparent
+        Me.Label58.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label58.Location = New System.Drawing.Point(104, 23)
+        Me.Label58.Name = "Label58"
+        Me.Label58.Size = New System.Drawing.Size(32, 18)
+        Me.Label58.TabIndex = 2
+        Me.Label58.Text = "Top"
+        '
+        'Label59
+        '
+        Me.Label59.AutoSize = True
+        Me.Label59.BackColor = System.Drawing.Color.Transparent
+        Me.Label59.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label59.Location = New System.Drawing.Point(8, 23)
+        Me.Label59.Name = "Label59"
+        Me.Label59.Size = New System.Drawing.Size(33, 18)
+        Me.Label59.TabIndex = 3
+        Me.Label59.Text = "Left"
+        '
+        'radTCS
+        '
+        Me.radTCS.AutoSize = True
+        Me.radTCS.BackColor = System.Drawing.Color.Transparent
+        Me.radTCS.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.radTCS.Location = New System.Drawing.Point(12, 70)
+        Me.radTCS.Name = "radTCS"
+        Me.radTCS.Size = New System.Drawing.Size(240, 24)
+        Me.radTCS.TabIndex = 2
+        Me.radTCS.Text = "TCS - Section 206C(9)"
+        Me.radTCS.UseVisualStyleBackColor = False
+        '
+        'radTDS
+        '
+        Me.radTDS.AutoSize = True
+        Me.radTDS.BackColor = System.Drawing.Color.Transparent
+        Me.radTDS.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.radTDS.Location = New System.Drawing.Point(12, 44)
+        Me.radTDS.Name = "radTDS"
+        Me.radTDS.Size = New System.Drawing.Size(240, 24)
+        Me.radTDS.TabIndex = 1
+        Me.radTDS.Text = "TDS - Section 197"
+        Me.radTDS.UseVisualStyleBackColor = False
+        '
+        'Label3
+        '
+        Me.Label3.BackColor = System.Drawing.Color.Transparent
+        Me.Label3.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label3.Location = New System.Drawing.Point(262, 56)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(720, 42)
+        Me.Label3.TabIndex = 9
+        Me.Label3.Text = "Application by a person for a certificate under section 197 and/or 206C(9) of the Income-tax Act, 1961, for no " & _
+    "deduction/collection of tax or deduction/collection of tax at a lower rate"
+        Me.Label3.TextAlign = System.Drawing.ContentAlignment.TopCenter
+        '
+        'Label106
+        '
+        Me.Label106.AutoSize = True
+        Me.Label106.BackColor = System.Drawing.Color.Transparent
+        Me.Label106.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label106.Location = New System.Drawing.Point(560, 32)
+        Me.Label106.Name = "Label106"
+        Me.Label106.Size = New System.Drawing.Size(124, 19)
+        Me.Label106.TabIndex = 8
+        Me.Label106.Text = "[See rule 28AA(1)]"
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.BackColor = System.Drawing.Color.Transparent
+        Me.Label1.Font = New System.Drawing.Font("Times New Roman", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.Location = New System.Drawing.Point(556, 6)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(132, 23)
+        Me.Label1.TabIndex = 7
+        Me.Label1.Text = "FORM NO. 13"
+        '
+        'Label8
+        '
+        Me.Label8.AutoSize = True
+        Me.Label8.BackColor = System.Drawing.Color.Transparent
+        Me.Label8.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label8.Location = New System.Drawing.Point(8, 12)
+        Me.Label8.Name = "Label8"
+        Me.Label8.Size = New System.Drawing.Size(116, 20)
+        Me.Label8.TabIndex = 10
+        Me.Label8.Text = "Assessment Year"
+        '
+        'cboAssessmentYear
+        '
+        Me.cboAssessmentYear.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cboAssessmentYear.FormattingEnabled = True
+        Me.cboAssessmentYear.Location = New System.Drawing.Point(142, 8)
+        Me.cboAssessmentYear.Name = "cboAssessmentYear"
+        Me.cboAssessmentYear.Size = New System.Drawing.Size(112, 24)
+        Me.cboAssessmentYear.TabIndex = 0
+        '
+        'btnClose
+        '
+        Me.btnClose.BackColor = System.Drawing.Color.Transparent
+        Me.btnClose.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.btnClose.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnClose.Location = New System.Drawing.Point(1124, 6)
+        Me.btnClose.Name = "btnClose"
+        Me.btnClose.Size = New System.Drawing.Size(80, 30)
+        Me.btnClose.TabIndex = 7
+        Me.btnClose.Text = "&Close"
+        Me.btnClose.UseVisualStyleBackColor = False
+        '
+        'btnPrint
+        '
+        Me.btnPrint.BackColor = System.Drawing.Color.Transparent
+        Me.btnPrint.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.btnPrint.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnPrint.Location = New System.Drawing.Point(1042, 6)
+        Me.btnPrint.Name = "btnPrint"
+        Me.btnPrint.Size = New System.Drawing.Size(80, 30)
+        Me.btnPrint.TabIndex = 6
+        Me.btnPrint.Text = "&Print"
+        Me.btnPrint.UseVisualStyleBackColor = False
+        '
+        'btnPreview
+        '
+        Me.btnPreview.BackColor = System.Drawing.Color.Transparent
+        Me.btnPreview.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.btnPreview.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnPreview.Location = New System.Drawing.Point(960, 6)
+        Me.btnPreview.Name = "btnPreview"
+        Me.btnPreview.Size = New System.Drawing.Size(80, 30)
+        Me.btnPreview.TabIndex = 5
+        Me.btnPreview.Text = "Pre&view"
+        Me.btnPreview.UseVisualStyleBackColor = False
+        '
+        'btnSave
+        '
+        Me.btnSave.BackColor = System.Drawing.Color.Transparent
+        Me.btnSave.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.btnSave.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnSave.Location = New System.Drawing.Point(878, 6)
+        Me.btnSave.Name = "btnSave"
+        Me.btnSave.Size = New System.Drawing.Size(80, 30)
+        Me.btnSave.TabIndex = 4
+        Me.btnSave.Text = "&Save"
+        Me.btnSave.UseVisualStyleBackColor = False
+        '
+        'Panel2
+        '
+        Me.Panel2.AutoScroll = True
+        Me.Panel2.BackColor = System.Drawing.Color.Transparent
+        Me.Panel2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Panel2.Controls.Add(Me.grpCollection)
+        Me.Panel2.Controls.Add(Me.grpAnnexureII)
+        Me.Panel2.Controls.Add(Me.Label49)
+        Me.Panel2.Controls.Add(Me.txtExemptIncomeDetails)
+        Me.Panel2.Controls.Add(Me.Label50)
+        Me.Panel2.Controls.Add(Me.labTrustVeri1)
+        Me.Panel2.Controls.Add(Me.txtVerificationTrustee)
+        Me.Panel2.Controls.Add(Me.labTrustVeri2)
+        Me.Panel2.Controls.Add(Me.txtVerificationTrust)
+        Me.Panel2.Controls.Add(Me.labTrustVeri3)
+        Me.Panel2.Controls.Add(Me.labVerification)
+        Me.Panel2.Controls.Add(Me.Label55)
+        Me.Panel2.Controls.Add(Me.Label102)
+        Me.Panel2.Controls.Add(Me.txtplace)
+        Me.Panel2.Controls.Add(Me.Label101)
+        Me.Panel2.Controls.Add(Me.txtDate)
+        Me.Panel2.Controls.Add(Me.txtAddress1)
+        Me.Panel2.Controls.Add(Me.Label56)
+        Me.Panel2.Controls.Add(Me.txtAddress2)
+        Me.Panel2.Controls.Add(Me.Label42)
+        Me.Panel2.Controls.Add(Me.Label41)
+        Me.Panel2.Controls.Add(Me.txtTotalIncome)
+        Me.Panel2.Controls.Add(Me.Label40)
+        Me.Panel2.Controls.Add(Me.txtTotalTax)
+        Me.Panel2.Controls.Add(Me.Label39)
+        Me.Panel2.Controls.Add(Me.txtTaxToBePaid)
+        Me.Panel2.Controls.Add(Me.Label38)
+        Me.Panel2.Controls.Add(Me.Label43)
+        Me.Panel2.Controls.Add(Me.mskAYPayment)
+        Me.Panel2.Controls.Add(Me.mskAdvanceTaxDate)
+        Me.Panel2.Controls.Add(Me.Label44)
+        Me.Panel2.Controls.Add(Me.Label45)
+        Me.Panel2.Controls.Add(Me.Label46)
+        Me.Panel2.Controls.Add(Me.Label47)
+        Me.Panel2.Controls.Add(Me.Label48)
+        Me.Panel2.Controls.Add(Me.mskTDSDate)
+        Me.Panel2.Controls.Add(Me.mskTCSDate)
+        Me.Panel2.Controls.Add(Me.Label37)
+        Me.Panel2.Controls.Add(Me.sprPointIX)
+        Me.Panel2.Controls.Add(Me.sprPointVIII)
+        Me.Panel2.Controls.Add(Me.Label36)
+        Me.Panel2.Controls.Add(Me.sprPointV)
+        Me.Panel2.Controls.Add(Me.Label34)
+        Me.Panel2.Controls.Add(Me.sprPointVI)
+        Me.Panel2.Controls.Add(Me.Label35)
+        Me.Panel2.Controls.Add(Me.sprPointVII)
+        Me.Panel2.Controls.Add(Me.Label22)
+        Me.Panel2.Controls.Add(Me.Label28)
+        Me.Panel2.Controls.Add(Me.Label29)
+        Me.Panel2.Controls.Add(Me.txtStatus)
+        Me.Panel2.Controls.Add(Me.Label30)
+        Me.Panel2.Controls.Add(Me.txtResidentialStatus)
+        Me.Panel2.Controls.Add(Me.Label31)
+        Me.Panel2.Controls.Add(Me.txtPAN)
+        Me.Panel2.Controls.Add(Me.Label32)
+        Me.Panel2.Controls.Add(Me.txtTAN)
+        Me.Panel2.Controls.Add(Me.Label33)
+        Me.Panel2.Controls.Add(Me.grpTCS)
+        Me.Panel2.Controls.Add(Me.grpTDS)
+        Me.Panel2.Controls.Add(Me.Label2)
+        Me.Panel2.Controls.Add(Me.Label4)
+        Me.Panel2.Controls.Add(Me.txtAssessingOfficer)
+        Me.Panel2.Controls.Add(Me.txtITOffice)
+        Me.Panel2.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Panel2.Location = New System.Drawing.Point(0, 104)
+        Me.Panel2.Name = "Panel2"
+        Me.Panel2.Size = New System.Drawing.Size(1224, 808)
+        Me.Panel2.TabIndex = 1
+        '
+        'grpCollection
+        '
+        Me.grpCollection.BackColor = System.Drawing.Color.Transparent
+        Me.grpCollection.Controls.Add(Me.grpAnnI)
+        Me.grpCollection.Controls.Add(Me.GroupBox4)
+        Me.grpCollection.Location = New System.Drawing.Point(9, 2145)
+        Me.grpCollection.Name = "grpCollection"
+        Me.grpCollection.Size = New System.Drawing.Size(1172, 668)
+        Me.grpCollection.TabIndex = 487
+        Me.grpCollection.TabStop = False
+        '
+        'grpAnnI
+        '
+        Me.grpAnnI.BackColor = System.Drawing.Color.Transparent
+        Me.grpAnnI.Controls.Add(Me.sprIntOnSecurities)
+        Me.grpAnnI.Controls.Add(Me.sprImmovableProperty)
+        Me.grpAnnI.Controls.Add(Me.sprRent)
+        Me.grpAnnI.Controls.Add(Me.sprLotteryCommission)
+        Me.grpAnnI.Controls.Add(Me.sprInsurenceIII)
+        Me.grpAnnI.Controls.Add(Me.sprNotInsuranceCommission)
+        Me.grpAnnI.Controls.Add(Me.sprContract)
+        Me.grpAnnI.Controls.Add(Me.sprUnits)
+        Me.grpAnnI.Controls.Add(Me.sprDividends)
+        Me.grpAnnI.Controls.Add(Me.sprOtherInterest)
+        Me.grpAnnI.Controls.Add(Me.sprFees)
+        Me.grpAnnI.Controls.Add(Me.sprSalari)
+        Me.grpAnnI.Controls.Add(Me.btnPreviewAnnexureI)
+        Me.grpAnnI.Controls.Add(Me.txtAnnIAddII)
+        Me.grpAnnI.Controls.Add(Me.Label7)
+        Me.grpAnnI.Controls.Add(Me.txtAnnIAddI)
+        Me.grpAnnI.Controls.Add(Me.mskAnn1Date)
+        Me.grpAnnI.Controls.Add(Me.Label75)
+        Me.grpAnnI.Controls.Add(Me.txtAnn1Place)
+        Me.grpAnnI.Controls.Add(Me.Label76)
+        Me.grpAnnI.Controls.Add(Me.strAnnexIFooter)
+        Me.grpAnnI.Controls.Add(Me.Label78)
+        Me.grpAnnI.Controls.Add(Me.strAnnexIHeader)
+        Me.grpAnnI.Controls.Add(Me.Label80)
+        Me.grpAnnI.Location = New System.Drawing.Point(8, 4)
+        Me.grpAnnI.Name = "grpAnnI"
+        Me.grpAnnI.Size = New System.Drawing.Size(1156, 326)
+        Me.grpAnnI.TabIndex = 0
+        Me.grpAnnI.TabStop = False
+        '
+        'sprIntOnSecurities
+        '
+        Me.sprIntOnSecurities.Location = New System.Drawing.Point(112, 66)
+        Me.sprIntOnSecurities.Name = "sprIntOnSecurities"
+        Me.sprIntOnSecurities.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprIntOnSecurities_Sheet1})
+        Me.sprIntOnSecurities.Size = New System.Drawing.Size(12, 34)
+        Me.sprIntOnSecurities.TabIndex = 489
+        Me.sprIntOnSecurities.Visible = False
+        '
+        'sprImmovableProperty
+        '
+        Me.sprImmovableProperty.Location = New System.Drawing.Point(127, 66)
+        Me.sprImmovableProperty.Name = "sprImmovableProperty"
+        Me.sprImmovableProperty.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprImmovableProperty_Sheet1})
+        Me.sprImmovableProperty.Size = New System.Drawing.Size(12, 34)
+        Me.sprImmovableProperty.TabIndex = 490
+        Me.sprImmovableProperty.Visible = False
+        '
+        'sprRent
+        '
+        Me.sprRent.Location = New System.Drawing.Point(142, 66)
+        Me.sprRent.Name = "sprRent"
+        Me.sprRent.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprRent_Sheet1})
+        Me.sprRent.Size = New System.Drawing.Size(12, 34)
+        Me.sprRent.TabIndex = 491
+        Me.sprRent.Visible = False
+        '
+        'sprLotteryCommission
+        '
+        Me.sprLotteryCommission.Location = New System.Drawing.Point(170, 66)
+        Me.sprLotteryCommission.Name = "sprLotteryCommission"
+        Me.sprLotteryCommission.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprLotteryCommission_Sheet1})
+        Me.sprLotteryCommission.Size = New System.Drawing.Size(12, 34)
+        Me.sprLotteryCommission.TabIndex = 492
+        Me.sprLotteryCommission.Visible = False
         InitializeComponentPart2()
         InitializeComponentPart3()
         InitializeComponentPart4()

@@ -1,6 +1,7 @@
 ' Job 3 (Form 13): the application for a lower-deduction certificate from the Other TDS Form
-' menu: filled, saved, previewed through the report stand-in, and its annexures (I for the chosen
-' income, I-A, II for the buyer) printed from their grids through the sheet-print dialogs.
+' menu: filled on the shown form, saved, previewed through the report stand-in, and its annexures
+' (I for the chosen income, I-A, II for the buyer) printed from their grids through the sheet-print
+' dialogs.
 Public Class Form13Tests
     <Fact>
     Public Sub Form13_IsSavedAndPreviewedWithItsAnnexures()
@@ -8,10 +9,17 @@ Public Class Form13Tests
         Dim f = OpenByMenu("Form13ToolStripMenuItem_Click", "frmForm13")
         Dim name = "APPLICANT13 " & (DateTime.Now.Ticks Mod 100000).ToString()
         Ui.Run(Sub()
+                   Field(Of RadioButton)(f, "radTDS").Checked = True
+                   ' Each field is entered where the user sees it: on the form, in its shown panels.
+                   For Each c In {"cboAssessmentYear", "radTDS", "txtAssessingOfficer", "txtName", "txtPAN", "btnSave"}
+                       Assert.True(Field(Of Control)(f, c).FindForm() Is f AndAlso Field(Of Control)(f, c).Visible, c & " is not shown on the form")
+                   Next
+                   SetText(f, "txtAssessingOfficer", "ITO WARD 1")
                    SetText(f, "txtName", name)
+                   SetText(f, "txtPAN", "ABCPF1234F")
                    Press(f, "btnSave")
                End Sub)
-        Assert.NotNull(Sql("Select AssesseeNo from TDS_Form13 where AssesseeNo=" & no & " and Name='" & name & "'"))
+        Assert.NotNull(Sql("Select AssesseeNo from TDS_Form13 where AssesseeNo=" & no & " and Name='" & name & "' and AssessingOfficer='ITO WARD 1' and PAN='ABCPF1234F'"))
         Ui.Run(Sub() Press(f, "btnPreview"))
         Assert.NotNull(OpenForm("frmPreview"))
         CloseForm("frmPreview")
