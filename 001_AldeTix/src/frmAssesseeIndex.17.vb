@@ -106,16 +106,16 @@ Partial Public Class frmAssesseeIndex
                         Case MsgBoxResult.Yes
                             cnTPTDSMySql.Close()
                             BackUpMySqlDB()
-                            Application.Exit()
+                            End
                         Case MsgBoxResult.No
-                            Application.Exit()
+                            End
                         Case MsgBoxResult.Cancel
                             blnExitFromExitButton = False
                             Exit Sub
                     End Select
                 Else
                     If MsgBox("Do you want to close the Software?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                        Application.Exit()
+                        End
                     End If
                 End If
             End If

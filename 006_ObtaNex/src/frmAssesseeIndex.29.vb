@@ -59,17 +59,17 @@ Partial Public Class frmAssesseeIndex
                         Case MsgBoxResult.Yes
                             cnTPTDSMySql.Close()
                             BackUpMySqlDB()
-                            Application.Exit()
+                            End
                         Case MsgBoxResult.Cancel
                             blnExitFromExitButton = False
                             Exit Sub
                         Case Else
-                            Application.Exit()
+                            End
                     End Select
                 Else
                     Select Case MsgBox("Do you want to close the Software?", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
                         Case MsgBoxResult.Yes
-                            Application.Exit()
+                            End
                     End Select
                 End If
             End If
