@@ -84,7 +84,7 @@ Public Class clsAutoUpdate
                 End If
             End If
         Catch ex As Exception
-            If (Err.Description = "The remote name could not be resolved: 'crm.vendor.example'" Or Err.Description = "Unable to connect to the remote server") Then
+            If (Err.Description = "The remote name could not be resolved: 'crm.vendor.example'" Or Err.Description = "Unable to connect to the remote server" Or Err.Description = "Error: NameResolutionFailure") Then
             Else
                 MsgBox(Err.Description)
             End If
