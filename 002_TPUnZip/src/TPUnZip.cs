@@ -129,7 +129,7 @@ namespace TPUnZip
             
             for(m=0;m<=outputFolder.Length;m++)
             {
-                j = tempoutputfolder.IndexOf("\\"); 
+                j = tempoutputfolder.IndexOfAny(new char[] { '\\', '/' }); 
                 if (j != -1)
                 {
                     tempoutputfolder = tempoutputfolder.Remove(0, j + 1);

@@ -32,6 +32,18 @@ Public Class UnZipTests
         Assert.False(File.Exists(IO.Path.Combine(folder, "AAAPA1234A_2025.zip")))
     End Sub
 
+    ' 006's Form 16 TRACES import hands on the path as its file dialog gives it, with "/" here.
+    <Fact>
+    Public Sub ExtractsAZipGivenWithForwardSlashes()
+        Dim folder = Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "unzip" & Guid.NewGuid().ToString("N"))).FullName
+        Dim zip = MakeZip(folder, "AAAPA1234A_2025.zip", "AAAPA1234A01011990", "AAAPA1234A_Q1.txt")
+
+        Dim p = Process.Start(New ProcessStartInfo("mono", $"""{Exe}"" ""AAAPA1234A01011990"" ""{zip}""") With {.UseShellExecute = False})
+        Assert.True(p.WaitForExit(60000))
+
+        Assert.Equal("content of AAAPA1234A_Q1.txt", File.ReadAllText(IO.Path.Combine(folder, "AAAPA1234A_Q1.txt")))
+    End Sub
+
     <Fact>
     Public Sub AMissingZipGetsFileNotFound()
         Dim unzip = Activator.CreateInstance(UnZipType, True)
