@@ -385,7 +385,7 @@ L1:
         Dim store As X509Store = Nothing
         ' This constructor opens the current user's personal store. OpenExistingOnly fails rather
         ' than creating the store.
-        store = New X509Store(StoreLocation.CurrentUser)
+        store = New X509Store(StoreName.My, StoreLocation.CurrentUser)
         store.Open(OpenFlags.OpenExistingOnly)
 
         Dim bSearch As Boolean = True

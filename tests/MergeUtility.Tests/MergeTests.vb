@@ -222,13 +222,13 @@ Public Class MergeTests
     End Sub
 
     ''' <summary>
-    ''' Puts the certificate with its private key in the user's personal store, the one the utility
-    ''' opens, and trusts it as a root, as Mono keeps them (certmgr -add / -importKey, cert-sync):
+    ''' Puts the certificate with its private key in the user's personal store "My" (certmgr -add -c My),
+    ''' and trusts it as a root, as Mono keeps them (certmgr -add / -importKey, cert-sync):
     ''' the key in a key container named by Mono's certificate hash, the root in the user's new-format Trust
     ''' store that Mono's X509Certificate2.Verify reads. With add False, takes them out again.
     ''' </summary>
     Private Shared Sub Install(cert As X509Certificate2, add As Boolean)
-        Dim my As New X509Store(StoreLocation.CurrentUser)
+        Dim my As New X509Store(StoreName.My, StoreLocation.CurrentUser)
         my.Open(OpenFlags.ReadWrite)
         Dim monoSecurity = System.Reflection.Assembly.Load("Mono.Security, Version=4.0.0.0, Culture=neutral, PublicKeyToken=0738eb9f132ed756")
         Dim trust As Object = monoSecurity.GetType("Mono.Security.X509.X509StoreManager").GetProperty("NewCurrentUser").GetValue(Nothing).TrustedRoot
