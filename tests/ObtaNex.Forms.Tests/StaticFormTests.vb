@@ -26,4 +26,19 @@ Public Class StaticFormTests
             CloseForm(form)
         Next
     End Sub
+
+    <Fact>
+    Public Sub Form36Old_OpensInsideTheMainWindowAndSaves()
+        Dim no = TheAssessee()
+        Dim appeal = "ITA " & DateTime.Now.Ticks
+        Dim f = OpenByMenu("Form36ToolStripMenuItem_Click", "frmForm36")
+        Ui.Run(Sub()
+                   SetText(f, "txtAppealNo", appeal)
+                   Press(f, "btnSave")
+               End Sub)
+        Assert.Equal({"Data Saved Successfully"}, Ui.Messages)
+        Assert.Equal(no, CStr(Sql("Select AssesseeNo From TDS_Form36 Where AppealNo='" & appeal & "'")))
+        Assert.True(Ui.Run(Function() f.MdiParent Is DefaultForm("MDIParent1")))
+        CloseForm("frmForm36")
+    End Sub
 End Class
