@@ -63,6 +63,7 @@ Partial Class MDIParent1
         Me.ChallanToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ChallansToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.Challan281ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ChallancumReturn26QBToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ChallanRegisterToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ChallanReportToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.FormsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -485,7 +486,7 @@ Partial Class MDIParent1
         '
         'ChallanToolStripMenuItem
         '
-        Me.ChallanToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ChallansToolStripMenuItem, Me.Challan281ToolStripMenuItem1, Me.ChallanRegisterToolStripMenuItem, Me.ChallanReportToolStripMenuItem})
+        Me.ChallanToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ChallansToolStripMenuItem, Me.Challan281ToolStripMenuItem1, Me.ChallancumReturn26QBToolStripMenuItem, Me.ChallanRegisterToolStripMenuItem, Me.ChallanReportToolStripMenuItem})
         Me.ChallanToolStripMenuItem.Name = "ChallanToolStripMenuItem"
         Me.ChallanToolStripMenuItem.Size = New System.Drawing.Size(72, 24)
         Me.ChallanToolStripMenuItem.Text = "Challan"
@@ -503,6 +504,12 @@ Partial Class MDIParent1
         Me.Challan281ToolStripMenuItem1.Name = "Challan281ToolStripMenuItem1"
         Me.Challan281ToolStripMenuItem1.Size = New System.Drawing.Size(349, 26)
         Me.Challan281ToolStripMenuItem1.Text = "Challan 281 - TDS Payment"
+        '
+        'ChallancumReturn26QBToolStripMenuItem
+        '
+        Me.ChallancumReturn26QBToolStripMenuItem.Name = "ChallancumReturn26QBToolStripMenuItem"
+        Me.ChallancumReturn26QBToolStripMenuItem.Size = New System.Drawing.Size(349, 26)
+        Me.ChallancumReturn26QBToolStripMenuItem.Text = "Challan-Cum-Return 26QB - TDS on Immovable Property"
         '
         'ChallanRegisterToolStripMenuItem
         '

@@ -80,7 +80,7 @@ Permission:
         frmTDSOptions.Show()
         frmTDSOptions.BringToFront()
     End Sub
-    Public Sub ChallancumReturn26QBToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Public Sub ChallancumReturn26QBToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChallancumReturn26QBToolStripMenuItem.Click
         frmForm141.MdiParent = Me
         frmForm141.Show()
         frmForm141.BringToFront()

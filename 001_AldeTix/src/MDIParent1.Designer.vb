@@ -83,6 +83,7 @@ Partial Class MDIParent1
     Friend WithEvents ChallanToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ChallansToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents Challan281ToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents ChallancumReturn26QBToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ChallanRegisterToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents FormsToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents SFTReportToolStripMenuItem As ToolStripMenuItem

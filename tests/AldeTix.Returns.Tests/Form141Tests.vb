@@ -1,8 +1,8 @@
-' Form 141 (26QB challan-cum-statement), opened by the main window's handler for it.
+' Form 141 (26QB challan-cum-statement), opened from the main window's Challan menu.
 Public Class Form141Tests
     Private Shared Function Open() As Form
         Dim main = DefaultForm("MDIParent1")
-        main.GetType().GetMethod("ChallancumReturn26QBToolStripMenuItem_Click").Invoke(main, New Object() {main, EventArgs.Empty})
+        Field(Of ToolStripMenuItem)(main, "ChallancumReturn26QBToolStripMenuItem").PerformClick()
         Return DefaultForm("frmForm141")
     End Function
 
@@ -45,7 +45,7 @@ Public Class Form141Tests
         Assert.StartsWith("Demo Version Expired.Challan will be completly filled with master data for e-Payment.", Ui.Messages(0))
     End Sub
     <Fact>
-    Public Sub Save_StoresTheStatementForTheMonth()
+    Public Sub Save_StoresAStatementForEachMonth()
         Dim no = Deductor.Selected()
         Try
             Sql("Delete From `Form 26QB` Where AssesseeNo=" & no)
@@ -59,9 +59,11 @@ Public Class Form141Tests
                    Ctl(Of MaskedTextBox)(f, "txtTransferorPAN").Text = "AAAPS2222S"
                    Ctl(Of TextBox)(f, "txtTDS").Text = "50000"
                    Click(Ctl(Of Button)(f, "btnSave"))
+                   Ctl(Of ComboBox)(f, "cboMonth").SelectedIndex = 1
+                   Click(Ctl(Of Button)(f, "btnSave"))
                End Sub)
-        Assert.Equal({"Data Saved Successfully"}, Ui.Messages)
-        Assert.Equal("AAAPS2222S", CStr(Sql("Select TransferorPAN From `Form 26QB` Where AssesseeNo=" & no & " And TransfereePAN='AAAPB1111B'")))
+        Assert.Equal({"Data Saved Successfully", "Data Saved Successfully"}, Ui.Messages)
+        Assert.Equal(2L, CLng(Sql("Select Count(*) From `Form 26QB` Where AssesseeNo=" & no & " And TransfereePAN='AAAPB1111B' And TransferorPAN='AAAPS2222S'")))
     End Sub
 
     <Fact>
