@@ -231,7 +231,7 @@ L1:
         btnPANVerification.BackgroundImage = frmAssesseeIndex.btnImage.BackgroundImage
     End Sub
 
-    Private Sub btnPANVerificationWithName_Click(sender As Object, e As EventArgs)
+    Private Sub btnPANVerificationWithName_Click(sender As Object, e As EventArgs) Handles Button1.Click
         ' Chrome is used when no browser has been chosen.
         If strWebbrowser = Nothing Then
             strWebbrowser = "Chrome"

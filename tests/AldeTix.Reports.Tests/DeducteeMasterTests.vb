@@ -103,4 +103,13 @@ Public Class DeducteeMasterTests
         Assert.Contains("No duplicate PAN found.", Ui.Messages)
         Assert.Equal(2L, CLng(Sql("Select Count(*) From TDS_DeducteeDetails Where AssesseeNo=" & no)))
     End Sub
+
+    <Fact>
+    Public Sub Button1_StartsTheBrowserForTheTracesLogin()
+        Deductor.Selected()
+        Dim f = Master()
+        ' Chrome's driver is sought beside the program; none ships here, so the start fails there.
+        Dim failure = Assert.ThrowsAny(Of Exception)(Sub() Ui.Run(Sub() Click(Ctl(Of Button)(f, "Button1"))))
+        Assert.Contains("chromedriver.exe", failure.GetBaseException().Message)
+    End Sub
 End Class
