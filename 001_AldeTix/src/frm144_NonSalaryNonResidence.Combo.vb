@@ -76,7 +76,7 @@ Partial Public Class frm144_NonSalaryNonResidence
         Else
             Exit Sub
         End If
-        ' The rate lookup and the tax as the grid's amount cell runs them (sprEntry_EditChange).
+        ' The rate lookup, the tax and the totals as the grid's amount cell runs them (sprEntry_EditChange).
         blnSC = False
         blnEC = False
         dblSCRate = 0
@@ -89,6 +89,13 @@ Partial Public Class frm144_NonSalaryNonResidence
             CalculateTDSRounded(blnEC, blnSC, dblSCRate)
         Else
             CalculateTDS(blnEC, blnSC, dblSCRate)
+        End If
+        sprEntry_Sheet1.Cells(6, 3).Value = Val(sprEntry_Sheet1.Cells(3, 3).Value) + Val(sprEntry_Sheet1.Cells(4, 3).Value) + Val(sprEntry_Sheet1.Cells(5, 3).Value)
+        sprEntry_Sheet1.Cells(7, 3).Value = Val(sprEntry_Sheet1.Cells(5, 1).Value) - Val(sprEntry_Sheet1.Cells(6, 3).Value)
+        If Val(sprEntry_Sheet1.Cells(3, 3).Value) > 0 Then
+            sprEntry_Sheet1.Cells(2, 11).Text = "Y"
+        Else
+            sprEntry_Sheet1.Cells(2, 11).Text = "N"
         End If
 L1:
         Exit Sub

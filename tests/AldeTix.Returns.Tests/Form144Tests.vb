@@ -58,6 +58,40 @@ Public Class Form144Tests
     End Sub
 
     <Fact>
+    Public Sub NaturePickedAfterTheAmount_SavesTheAmountAfterTax()
+        Dim no = Deductor.Selected()
+        Sql("Delete From " & Table & " Where AssesseeNo=" & no)
+        Ui.Messages.Clear()
+        Ui.Run(Sub()
+                   Click(Ctl(Of Label)(DefaultForm("frmAssesseeIndex"), "lbl27Q1"))
+                   Dim f = DefaultForm("MDIParent1").ActiveMdiChild
+                   Dim spread = Field(Of FarPoint.Win.Spread.FpSpread)(f, "sprEntry")
+                   Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprEntry_Sheet1")
+                   Dim edit = Sub(row As Integer, col As Integer, typed As String)
+                                  sheet.SetActiveCell(row, col)
+                                  spread.GetType().GetMethod("StartEditing", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(spread, New Object() {typed})
+                                  If typed Is Nothing Then
+                                      Dim combo = spread.Controls.OfType(Of ComboBox)().Single()
+                                      combo.SelectedIndex = combo.Items.Cast(Of Object)().ToList().FindIndex(Function(i) CStr(i).StartsWith("1040"))
+                                  End If
+                                  spread.GetType().GetMethod("StopEditing", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(spread, New Object() {True})
+                              End Sub
+                   sheet.Cells(2, 1).Value = "JOHN SMITH"
+                   sheet.Cells(3, 5).Value = "ABCPS1234K"
+                   sheet.Cells(0, 1).Value = "20/06/2026"
+                   sheet.Cells(1, 1).Value = "20/06/2026"
+                   spread.Focus()
+                   edit(5, 1, "80000")
+                   edit(3, 1, Nothing)
+                   Ctl(Of Button)(f, "btnF5").PerformClick()
+               End Sub)
+        Assert.Empty(Ui.Messages)
+        ' Nature 1040 takes 5% (cess included) of 80,000.
+        Assert.Equal(76000.0, CDbl(Sql("Select AmtAfterTDS From " & Table & " Where AssesseeNo=" & no & " And DeducteeName='JOHN SMITH'")))
+        Deductor.CloseChildren()
+    End Sub
+
+    <Fact>
     Public Sub RowWithoutAmount_GetsTheFormsMessage()
         Dim no = EnterRow(Nothing)
         Assert.Equal({"Please give Amount Paid or Credited before Saving the Transaction"}, Ui.Messages)
