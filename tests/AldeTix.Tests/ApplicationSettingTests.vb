@@ -17,6 +17,23 @@ Public Class ApplicationSettingTests
     End Sub
 
     <Fact>
+    Public Sub OpensWithTheSettingsTheProgramRunsOn()
+        Program.Start()
+        Ui.Messages.Clear()
+        Try
+            Dim host = Ui.Run(Function()
+                                  Dim f = Open()
+                                  Ctl(Of Button)(f, "btnTestConnectionMySql").PerformClick()
+                                  Return Ctl(Of TextBox)(f, "txtMySQLHost").Text
+                              End Function)
+            Assert.Equal("127.0.0.1", host)
+            Assert.Equal({"Database connection succeeded.."}, Ui.Messages)
+        Finally
+            Ui.Run(Sub() DefaultForm("frmApplicationSetting").Close())
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ShowsTheDatabaseSettingsRefusesAWrongPasswordAndSavesAWorkingOne()
         Program.Start()
         ' The settings file the form rewrites is put back afterwards, and the form closed.
