@@ -47,6 +47,7 @@ L1:
         Dim dt As New DataTable
         If cboQuarter.Text = "" Then
             MsgBox("Please select Quarter", MsgBoxStyle.Information)
+            Exit Sub
         End If
         Dim blnInsert As Boolean = False
         Call CheckDatabaseConnection()

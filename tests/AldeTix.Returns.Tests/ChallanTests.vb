@@ -47,6 +47,8 @@ Public Class ChallanTests
                    Ctl(Of Button)(f, "btnNew").PerformClick()
                    Ctl(Of ComboBox)(f, "cboQuarter").Text = "Q1"
                    Ctl(Of RadioButton)(f, "radCompany").Checked = True
+                   Dim nature = Ctl(Of ComboBox)(f, "cboNatureOfPayment")
+                   nature.SelectedIndex = nature.Items.Cast(Of String)().ToList().FindIndex(Function(i) i.StartsWith("1023"))
                    Ctl(Of TextBox)(f, "txtIncomeTax").Text = "5000"
                    Ctl(Of TextBox)(f, "txtInterest").Text = "75"
                    Ctl(Of Button)(f, "btnSave").PerformClick()
@@ -54,6 +56,7 @@ Public Class ChallanTests
         Assert.Empty(Ui.Messages)
         ' Saved as a 281 challan on account of company deductees, its total the sum of the amounts.
         Assert.Equal("0020", CStr(Sql("Select MajorHead From TDS_Challan Where AssesseeNo=" & no & " And ChallanNo='281' And Quarter='Q1'")))
+        Assert.Equal("1023", CStr(Sql("Select NatureOfPayment From TDS_Challan Where AssesseeNo=" & no)))
         Assert.Equal(5075.0, CDbl(Sql("Select Total From TDS_Challan Where AssesseeNo=" & no)))
 
         ' Print fills the challan report through the report stand-in and opens the print window.
@@ -69,6 +72,24 @@ Public Class ChallanTests
         ' Delete removes the challan shown and says so.
         Ui.Run(Sub() Ctl(Of Button)(DefaultForm("frmChallan281"), "btnDelete").PerformClick())
         Assert.Equal({"Challan Deleted"}, Ui.Messages)
+        Assert.Equal(0L, CLng(Sql("Select Count(*) From TDS_Challan Where AssesseeNo=" & no)))
+        Deductor.CloseChildren()
+    End Sub
+
+    <Fact>
+    Public Sub Challan281_WithoutQuarterIsRefused()
+        Dim no = Deductor.Selected()
+        Sql("Delete From TDS_Challan Where AssesseeNo=" & no)
+        Ui.Run(Sub() Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Challan281ToolStripMenuItem1").PerformClick())
+        Ui.Messages.Clear()
+        Ui.Run(Sub()
+                   Dim f = DefaultForm("frmChallan281")
+                   Ctl(Of Button)(f, "btnNew").PerformClick()
+                   Ctl(Of ComboBox)(f, "cboQuarter").Text = ""
+                   Ctl(Of TextBox)(f, "txtIncomeTax").Text = "5000"
+                   Ctl(Of Button)(f, "btnSave").PerformClick()
+               End Sub)
+        Assert.Equal({"Please select Quarter"}, Ui.Messages)
         Assert.Equal(0L, CLng(Sql("Select Count(*) From TDS_Challan Where AssesseeNo=" & no)))
         Deductor.CloseChildren()
     End Sub
