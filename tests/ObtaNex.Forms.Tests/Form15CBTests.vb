@@ -1,4 +1,4 @@
-' Job 2 (15CB): the accountant's certificate from the Other TDS Form menu: filled, saved, written
+' Job 2 (15CB): the accountant's certificate from the Other TDS Form menu: filled, validated, saved, written
 ' as XML and read back from that XML.
 Public Class Form15CBTests
     <Fact>
@@ -12,8 +12,28 @@ Public Class Form15CBTests
                    SetText(f, "txtRemitterName", remitter)
                    SetText(f, "txtPANTAN", "ABCPR1234K")
                    SetText(f, "txtBeneficiaryName", "Overseas Beneficiary")
+                   ' The rest of what validation asks for; each combo from its own list.
+                   For Each pair In {"txtBeneficiaryFlat=1", "txtBeneficiaryArea=Mitte", "txtBeneficiaryCity=Berlin", "txtBeneficiaryState=Berlin",
+                                     "txtRemittanceAmountPayableForeign=1000", "txtRemittanceAmountPayableINR=90000", "txtRemittanceBranchOfBank=Pune",
+                                     "mskRemittanceDate=15/06/2025", "txtAmtChargeableToTax=90000", "txtTaxLiability=9000", "txtTDSForeign=100",
+                                     "txtTDSINR=9000", "txtRate=10", "txtAccountantName=A Accountant", "txtFirmName=A And Co", "txtAccountantFlat=2",
+                                     "txtAccountantArea=Camp", "txtAccountantCity=Pune", "txtAccountantState=Maharashtra", "txtMembershipNumber=123456"}
+                       SetText(f, pair.Split("="c)(0), pair.Split("="c)(1))
+                   Next
+                   For Each pair In {"cboIWe=We", "cboPrefixRemitter=M/s", "cboPrefixBeneficiary=Mr", "cboBeneficiaryCountry=Germany-49",
+                                     "cboRemittanceCountry=Germany-49", "cboAccountantCountry=India-91", "cboRemittanceCurrency=EURO",
+                                     "cboRemittanceNameOfBank=State Bank of India", "cboNatureOfRemittance=ROYALTY-16.48",
+                                     "cboNatureOfRemittanceCode=Other Business Services|RB-10.1", "cboTaxabilityUnderITAct=Yes",
+                                     "cboResCertificate=No", "cboTechServices=No", "cboBP=No", "cboCG=No", "cboOS=No", "cboTDSRate=AS PER INCOME-TAX ACT"}
+                       Dim c = Field(Of ComboBox)(f, pair.Split("="c)(0))
+                       c.SelectedIndex = c.Items.IndexOf(pair.Split("="c)(1))
+                       Assert.True(c.SelectedIndex >= 0, pair)
+                   Next
+                   Field(Of ComboBox)(f, "cboRBICode").SelectedIndex = 0
+                   Press(f, "btnValidateData")
                    Press(f, "btnSave")
                End Sub)
+        Assert.Contains("Data Validation Successfully.", Ui.Messages)
         Assert.NotNull(Sql("Select AssesseeNo from TDS_Form15CBNew where AssesseeNo=" & no & " and RemitterName='" & remitter & "'"))
         AnswerFileDialog(xml)
         Ui.Run(Sub() Press(f, "btnGenerateXML"))
