@@ -406,6 +406,14 @@ Partial Class frmITR1
         Me.sprTDS1.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprTDS1_Sheet1})
         Me.sprTDS1.Size = New System.Drawing.Size(900, 220)
         Me.sprTDS1.Name = "sprTDS1"
+        Me.sprTDS1_Sheet1.ColumnCount = 5
+        Me.sprTDS1_Sheet1.DataAutoHeadings = False
+        Me.sprTDS1_Sheet1.Columns.Get(0).Label = "ID"
+        Me.sprTDS1_Sheet1.Columns.Get(1).Label = "TAN of the Employer"
+        Me.sprTDS1_Sheet1.Columns.Get(2).Label = "Name of the Employer"
+        Me.sprTDS1_Sheet1.Columns.Get(3).Label = "Income chargeable under Salaries"
+        Me.sprTDS1_Sheet1.Columns.Get(4).Label = "Total tax deducted"
+        Me.sprTDS1_Sheet1.Columns.Get(0).Visible = False
         Me.Label119.AutoSize = True
         Me.Label119.Name = "Label119"
         Me.txtSATotal.Name = "txtSATotal"
@@ -450,6 +458,17 @@ Partial Class frmITR1
         Me.sprTDS2.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprTDS2_Sheet1})
         Me.sprTDS2.Size = New System.Drawing.Size(900, 220)
         Me.sprTDS2.Name = "sprTDS2"
+        Me.sprTDS2_Sheet1.ColumnCount = 8
+        Me.sprTDS2_Sheet1.DataAutoHeadings = False
+        Me.sprTDS2_Sheet1.Columns.Get(0).Label = "ID"
+        Me.sprTDS2_Sheet1.Columns.Get(1).Label = "TAN of the Deductor"
+        Me.sprTDS2_Sheet1.Columns.Get(2).Label = "Name of the Deductor"
+        Me.sprTDS2_Sheet1.Columns.Get(3).Label = "Unique TDS Certificate Number"
+        Me.sprTDS2_Sheet1.Columns.Get(4).Label = "Deducted Year"
+        Me.sprTDS2_Sheet1.Columns.Get(5).Label = "Tax Deducted"
+        Me.sprTDS2_Sheet1.Columns.Get(6).Label = "Amount claimed this year"
+        Me.sprTDS2_Sheet1.Columns.Get(7).Label = "Amount claimed in the hands of spouse"
+        Me.sprTDS2_Sheet1.Columns.Get(0).Visible = False
         Me.txtTotalTDS2.Name = "txtTotalTDS2"
         Me.Label122.AutoSize = True
         Me.Label122.Name = "Label122"

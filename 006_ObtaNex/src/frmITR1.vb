@@ -163,22 +163,24 @@ Partial Public Class frmITR1
         TaxPaid = 4
         Id = 5
     End Enum
+    ' The two TDS sheets hold the record's ID first (a hidden column), as their loads bind the
+    ' table and as the printed schedules and totals read them.
     Private Enum enmITR1TDS1DeductedBySalary
-        TAN = 0
-        EmployerName = 1
-        GrossSalary = 2
-        TaxDeducted = 3
-        Id = 4
+        Id = 0
+        TAN = 1
+        EmployerName = 2
+        GrossSalary = 3
+        TaxDeducted = 4
     End Enum
     Private Enum enmITR1TDS2OnOther
-        TAN = 0
-        DeductorName = 1
-        CertNo = 2
-        DeductedYear = 3
-        TaxDeducted = 4
-        TDSClaim = 5
-        SpouseAmt = 6
-        Id = 7
+        Id = 0
+        TAN = 1
+        DeductorName = 2
+        CertNo = 3
+        DeductedYear = 4
+        TaxDeducted = 5
+        TDSClaim = 6
+        SpouseAmt = 7
     End Enum
     Private Enum enmITR1TCS
         TAN = 0

@@ -21,3 +21,29 @@ Public Class ITR1Tests
         CloseForm("frmITR1")
     End Sub
 End Class
+
+' Job 6 (ITR-1): the salary TDS schedule keeps each employer's TAN in its column when saved and
+' opened again.
+Public Class ITR1TDSTests
+    <Fact>
+    Public Sub Employers_KeepTheirTAN()
+        Dim no = TheAssessee()
+        Dim f = OpenByMenu("ToolStripMenuItem9_Click", "frmITR1")
+        Ui.Run(Sub()
+                   Dim s = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprTDS1_Sheet1")
+                   s.Cells(0, 1).Text = "PNEA11111B" : s.Cells(0, 2).Text = "First Employer" : s.Cells(0, 3).Value = 300000 : s.Cells(0, 4).Value = 4500
+                   s.Cells(1, 1).Text = "PNEA22222C" : s.Cells(1, 2).Text = "Second Employer" : s.Cells(1, 3).Value = 200000 : s.Cells(1, 4).Value = 4800
+                   Press(f, "btnSave")
+               End Sub)
+        Assert.Equal(2L, CLng(Sql("Select count(*) from TDS_ITRScheduleTDS1 where AssesseeNo=" & no & " and TAN in ('PNEA11111B','PNEA22222C')")))
+        CloseForm("frmITR1")
+        f = OpenByMenu("ToolStripMenuItem9_Click", "frmITR1")
+        Ui.Run(Sub()
+                   Dim s = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprTDS1_Sheet1")
+                   Assert.Equal({"PNEA11111B", "First Employer", "PNEA22222C", "Second Employer"}, {s.Cells(0, 1).Text, s.Cells(0, 2).Text, s.Cells(1, 1).Text, s.Cells(1, 2).Text})
+                   Assert.Equal("9300", Field(Of Control)(f, "txtTotalTDS1").Text)
+               End Sub)
+        Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error"))
+        CloseForm("frmITR1")
+    End Sub
+End Class
