@@ -46,3 +46,24 @@ Public Class PanRuleTests
         CloseForm(form)
     End Sub
 End Class
+
+' Job 4: 49A in NSDL's layout and the PAN correction in the new format are written on their blank
+' PDF forms, which ship beside the exe.
+Public Class PanPdfTests
+    <Theory>
+    <InlineData("PANFormToolStripMenuItem_Click", "frmForm49A", "txtAbbreviation", "Form49A_NSDL-F.pdf")>
+    <InlineData("PANCorrectionToolStripMenuItem_Click", "frmPANCorrectionForm", "txtCardName", "PAN CRF.pdf")>
+    Public Sub Application_IsPrintedOnItsPdfForm(menu As String, form As String, nameBox As String, pdf As String)
+        TheAssessee()
+        Dim f = OpenByMenu(menu, form)
+        Dim file = Path.Combine(Application.StartupPath, "Temp", SystemInformation.ComputerName & "-1", pdf)
+        IO.File.Delete(file)
+        Ui.Run(Sub()
+                   Press(f, "btnNew")
+                   SetText(f, nameBox, "PDF APPLICANT")
+                   Press(f, "btnPreview")
+               End Sub)
+        Assert.True(IO.File.Exists(file), "no PDF; messages: " & String.Join(" | ", Ui.Messages))
+        CloseForm(form)
+    End Sub
+End Class

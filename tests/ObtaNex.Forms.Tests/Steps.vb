@@ -25,7 +25,7 @@ Public Module Steps
         If assessee IsNot Nothing Then Return assessee
         ' The program reads its art beside the running exe (here the test host's folder), as it
         ' does its settings.
-        For Each art In {"Tick2.png", Path.Combine("ITR", "ITR1_2015.pdf"), Path.Combine("ITR", "ITR1_2016.pdf")}
+        For Each art In {"Tick2.png", Path.Combine("ITR", "ITR1_2015.pdf"), Path.Combine("ITR", "ITR1_2016.pdf"), Path.Combine("Reports", "Form49A_NSDL.pdf"), Path.Combine("Reports", "PAN CR.pdf")}
             Dim there = Path.Combine(Application.StartupPath, art)
             If File.Exists(there) Then Continue For
             Directory.CreateDirectory(Path.GetDirectoryName(there))
