@@ -306,6 +306,7 @@ Partial Public Class MDIParent1
         End If
     End Sub
     Private Sub Form61ToolStripMenuItem10_Click(sender As Object, e As EventArgs) Handles Form61ToolStripMenuItem10.Click
+        frmForm61.MdiParent = Me
         If (blnEnablePasswordSecurity = True) And (strAccessLevel <> "Admin") Then
             Dim AccessPermission As String = ""
             AccessPermission = GetModulePermission("Other Form")

@@ -27,3 +27,32 @@ Public Class StaticFormTests
         Next
     End Sub
 End Class
+
+' Job 3: Form 61, the half-yearly statement of the Form 60 declarations received, from the Forms
+' menu: saved for its half-year, shown again when reopened and previewed through its report.
+Public Class Form61Tests
+    <Fact>
+    Public Sub Statement_IsSavedReloadedAndPreviewed()
+        Dim no = TheAssessee()
+        Dim f = OpenByMenu("Form61ToolStripMenuItem10_Click", "frmForm61")
+        Ui.Run(Sub()
+                   Field(Of ComboBox)(f, "cboPeriod").SelectedIndex = 1
+                   SetText(f, "txtNoOfDeclarations", "12")
+                   SetText(f, "txtDesignation", "Branch Manager")
+                   Press(f, "btnSave")
+               End Sub)
+        Assert.Equal(12, CInt(Sql("Select NoOfDeclarations from TDS_Form61 where AssesseeNo=" & no & " and Period='October to March'")))
+        CloseForm("frmForm61")
+        f = OpenByMenu("Form61ToolStripMenuItem10_Click", "frmForm61")
+        Ui.Run(Sub()
+                   Field(Of ComboBox)(f, "cboPeriod").SelectedIndex = 1
+                   Assert.Equal("Branch Manager", Field(Of Control)(f, "txtDesignation").Text)
+                   Press(f, "btnPreview")
+               End Sub)
+        Assert.True(OpenForm("frmPreview") IsNot Nothing, "no preview; messages: " & String.Join(" | ", Ui.Messages))
+        Assert.Equal("12", ReportText("txtNoOfDeclarations"))
+        Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error"))
+        CloseForm("frmPreview")
+        CloseForm("frmForm61")
+    End Sub
+End Class
