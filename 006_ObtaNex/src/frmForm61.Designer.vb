@@ -75,7 +75,7 @@ Partial Class frmForm61
         Me.Panel1.Controls.Add(Me.GroupBox4)
         Me.Panel1.Location = New System.Drawing.Point(0, 0)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(900, 78)
+        Me.Panel1.Size = New System.Drawing.Size(900, 100)
         '
         'Label106
         '
@@ -200,7 +200,7 @@ Partial Class frmForm61
         Me.Panel2.Controls.Add(Me.txtPlace)
         Me.Panel2.Controls.Add(Me.Label15)
         Me.Panel2.Controls.Add(Me.mskDate)
-        Me.Panel2.Location = New System.Drawing.Point(0, 78)
+        Me.Panel2.Location = New System.Drawing.Point(0, 100)
         Me.Panel2.Name = "Panel2"
         Me.Panel2.Size = New System.Drawing.Size(900, 360)
         '
@@ -335,7 +335,7 @@ Partial Class frmForm61
         '
         'mskDate
         '
-        Me.mskDate.Mask = "00/00/0000"
+        Me.mskDate.Mask = "##/##/####"
         Me.mskDate.Location = New System.Drawing.Point(350, 297)
         Me.mskDate.Name = "mskDate"
         Me.mskDate.Size = New System.Drawing.Size(90, 20)
@@ -344,7 +344,7 @@ Partial Class frmForm61
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(900, 440)
+        Me.ClientSize = New System.Drawing.Size(900, 460)
         Me.Controls.Add(Me.Panel2)
         Me.Controls.Add(Me.Panel1)
         Me.Name = "frmForm61"
