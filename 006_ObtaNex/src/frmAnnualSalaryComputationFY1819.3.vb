@@ -185,7 +185,19 @@ L1:
             End If
         End If
 
-        dtPAN = Connect.GetTable(strSQL)
+        If blnIsMySql Then
+            ' MySQL spells SQL Server's ISNULL as IFNULL: the same four lists, their values as parameters.
+            Dim adp As New MySql.Data.MySqlClient.MySqlDataAdapter("Select ID, DeducteeName ,Branch, PAN, Status,ResStatus,PANVerified,Sex," _
+                    & "DOB,Designation,JoiningDate,LeavingDate from TDS_DeducteeDetails Where AssesseeNo =@No And FormNo='24Q'" _
+                    & If(cboBranch.Text = "All" Or cboBranch.Text = "" Or cboBranch.Text = "(Blank)", "", " And Branch=@Branch") _
+                    & If(chkDeducteeListWithHiddenDeductee.Checked, "", " And IFNULL(HideFlag,0)=0") & " Order by DeducteeName", cnTPTDSMySql)
+            adp.SelectCommand.Parameters.AddWithValue("@No", Val(lblAssesseeNo.Text))
+            adp.SelectCommand.Parameters.AddWithValue("@Branch", cboBranch.Text)
+            dtPAN = New DataTable
+            adp.Fill(dtPAN)
+        Else
+            dtPAN = Connect.GetTable(strSQL)
+        End If
 
         Dim cmb As New FarPoint.Win.Spread.CellType.ComboBoxCellType
 
@@ -243,6 +255,32 @@ L1:
         ' There is one table per financial year, named from lblFY.Text, for example
         ' "TDS_AnnualSalaryTDSTransaction_" followed by that label.
         strTableName = "TDS_AnnualSalaryTDSTransaction_" & lblFY.Text
+
+        If blnIsMySql Then
+            ' On MySQL the year's table is named with "_" for the "-" of the year, as 006 reads it
+            ' (frmSalaryTDSComputation) and as 001 names its own annual tables, and is made in
+            ' MySQL's form with the same columns as below.
+            Connect.RunSql("CREATE TABLE IF NOT EXISTS `TDS_AnnualSalaryTDSTransaction_" & lblFY.Text.Replace("-", "_") & "`(" _
+                & "ID bigint NOT NULL AUTO_INCREMENT,AssesseeNo bigint NULL,ReturnType nvarchar(10) NULL,UpdationMode nvarchar(10) NULL," _
+                & "EmployeeName nvarchar(150) NULL,Category nvarchar(20) NULL,PAN nvarchar(20) NULL,Designation nvarchar(50) NULL," _
+                & "PeriodFrom nvarchar(20) NULL,PeriodTo nvarchar(20) NULL,SalaryAndAllow Double NULL,Perquisites Double NULL," _
+                & "ProfitInLieu Double NULL,Allow10 Double NULL,CurrEmplrTaxableAmt Double NULL,PrevEmplrTaxableAmt Double NULL," _
+                & "TotalSalaryIncome Double NULL,EntertainmentTax Double NULL,ProfTax Double NULL,OtherIncome Double NULL," _
+                & "GrossTotalIncome Double NULL,Ded80CCE Double NULL,Ded80CCG Double NULL,DedChapVIA Double NULL," _
+                & "TotalTaxableIncome Double NULL,TaxOnIncome Double NULL,Rebate87A Double NULL,TaxAfterRebate Double NULL," _
+                & "Surcharge Double NULL,EduCess Double NULL,TotalTaxPayable Double NULL,Relief89 Double NULL,TaxAfterRelief Double NULL," _
+                & "TDSCurrEmployer Double NULL,TDSPrevEmployer Double NULL,TotalTDS Double NULL,ExcessShortfall Double NULL," _
+                & "WhetherHigherRate nvarchar(10) NULL,Branch nvarchar(50) NULL,PANFlag nvarchar(10) NULL,PANCounter nvarchar(10) NULL," _
+                & "LastGrossTotalIncome Double NULL,SalDetRecNo bigint NULL,WhetherHRAClaim nvarchar(3) NULL," _
+                & "PANOfLandlord1 nvarchar(20) NULL,NameOfLandlord1 nvarchar(500) NULL,PANOfLandlord2 nvarchar(20) NULL,NameOfLandlord2 nvarchar(500) NULL," _
+                & "WhetherInterestPaidToLender nvarchar(3) NULL,PANOfLender1 nvarchar(20) NULL,NameOfLender1 nvarchar(500) NULL," _
+                & "PANOfLender2 nvarchar(20) NULL,NameOfLender2 nvarchar(500) NULL," _
+                & "WhetherContributionsPaidByTrusteesSuperannuationFund nvarchar(3) NULL,NameOfSuperannuationFund nvarchar(500) NULL," _
+                & "DateFromWhichContributed nvarchar(20) NULL,DateToWhichContributed nvarchar(20) NULL,AmountOfContributionRepaid Double NULL," _
+                & "AverageRateOfDeductionOfTax Double NULL,AmountOfTaxDeductedOnSuperannuationFund Double NULL," _
+                & "GrossTotalIncomeIncludingContribution Double NULL,StandDeduction16ia Double NULL,PRIMARY KEY (ID))")
+            Exit Sub
+        End If
 
         strSQL = "SELECT Table_name as TablesName from information_schema.tables where Table_name ='" & strTableName & "'"
 
@@ -440,6 +478,7 @@ L1:
         lngMCount = Val(sprEntry_Sheet1.Cells(10, 5).Value)
 
         strTableName = "TDS_AnnualSalaryTDSTransaction_" & lblFY.Text
+        If blnIsMySql Then strTableName = "TDS_AnnualSalaryTDSTransaction_" & lblFY.Text.Replace("-", "_")
         strSQL = "Select * From " & strTableName & " Where ID =" & lngMCount
 
         Dim dt As DataTable = Connect.GetTable(strSQL)

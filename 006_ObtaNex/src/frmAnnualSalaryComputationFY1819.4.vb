@@ -27,6 +27,7 @@ Partial Public Class frmAnnualSalaryComputationFY1819
         ' Each financial year has its own table, named from lblFY, so changing lblFY points every
         ' query at a different table.
         strTable = "TDS_AnnualSalaryTDSTransaction_" + lblFY.Text
+        If blnIsMySql Then strTable = "TDS_AnnualSalaryTDSTransaction_" & lblFY.Text.Replace("-", "_")
 
         strSQL = "Select *  From " & strTable & " Where ID =" & lnID
 
@@ -208,6 +209,7 @@ L6:
         strSQL = ""
 
         strTable = "TDS_AnnualSalaryTDSTransaction_" + lblFY.Text
+        If blnIsMySql Then strTable = "TDS_AnnualSalaryTDSTransaction_" & lblFY.Text.Replace("-", "_")
 
         CheckAnnualSalaryTDSTransactionTable()
 
@@ -239,7 +241,20 @@ L6:
                 End If
         End Select
 
-        dtTable = Connect.GetTable(strSQL)
+        If blnIsMySql Then
+            ' MySQL spells ISNULL as IFNULL: the same lists, their values as parameters.
+            Dim adp As New MySql.Data.MySqlClient.MySqlDataAdapter("Select " & strFields & " From " & strTable & " Where AssesseeNo=@No And ReturnType=@Type" _
+                & If(cboPANFlag.Text = "Y" Or cboPANFlag.Text = "N", " And PANFlag =@Flag", If(cboPANFlag.Text = "Blank", " And IFNULL(PANFlag ,'')=''", "")) _
+                & If(cboBranch.Text = "" Or cboBranch.Text = "All", "", " And Branch =@Branch") & " Order by ID ", cnTPTDSMySql)
+            adp.SelectCommand.Parameters.AddWithValue("@No", Val(lblAssesseeNo.Text))
+            adp.SelectCommand.Parameters.AddWithValue("@Type", lblReturnType.Text)
+            adp.SelectCommand.Parameters.AddWithValue("@Flag", cboPANFlag.Text)
+            adp.SelectCommand.Parameters.AddWithValue("@Branch", cboBranch.Text)
+            dtTable = New DataTable
+            adp.Fill(dtTable)
+        Else
+            dtTable = Connect.GetTable(strSQL)
+        End If
 
         ' RowCount is set to the row count before binding. Columns are sized after binding so the
         ' widths fit the loaded data.

@@ -1,6 +1,7 @@
 ' 24Q salary TDS (frmSalaryTDSComputation, from the client list's Q4 label): an employee's salary
 ' row is saved to the year's table and listed again on reload; its annual salary computation (F12)
-' carries a salary through the standard deduction to the taxable income and the tax.
+' carries a salary through the standard deduction to the taxable income and the tax, and is saved
+' (F5) to the year's annual table and listed again (F6).
 Public Class SalaryTests
     <Fact>
     Public Sub Form24Q_SalaryRowSavedAndAnnualComputationWorkedOut()
@@ -30,19 +31,29 @@ Public Class SalaryTests
 
         Ui.Run(Sub() Click(q4, "btnF12_Click"))
         Dim f = OpenForm("frmAnnualSalaryComputationFY1819")
-        ' The annual computation's own tables are written in SQL Server's dialect only (brackets,
-        ' ISNULL, unquoted year tables): on this machine's MySQL its loads and saves end with the
-        ' Connect message, so only its working out is followed here.
         Dim grid = Ui.Run(Function()
                               Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprEntry_Sheet1")
                               sheet.Cells(0, 1).Value = "EMPLOYEE ONE"
                               sheet.Cells(1, 1).Value = "Others"
                               sheet.Cells(2, 1).Value = "AAAPE1234E"
+                              sheet.Cells(4, 1).Value = "01/04/" & fy.Substring(0, 4)
+                              sheet.Cells(5, 1).Value = "31/03/" & fy.Substring(5, 4)
                               sheet.Cells(6, 1).Value = 600000
                               Return {CStr(sheet.Cells(10, 1).Value), CStr(sheet.Cells(1, 3).Value), CStr(sheet.Cells(8, 3).Value), CStr(sheet.Cells(9, 3).Value)}
                           End Function)
         ' The standard deduction is capped at 50000 from 2019-2020 on.
         Assert.Equal({"600000", "50000", "550000"}, grid.Take(3))
         Assert.True(Val(grid(3)) > 0, "no tax worked out")
+
+        ' F5 saves the computation to the year's annual table, F6 lists it again.
+        Dim reloaded = Ui.Run(Function()
+                                  Click(f, "btnF5_Click")
+                                  Click(f, "btnF6_Click")
+                                  Dim list = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprTransDetails_Sheet1")
+                                  Return Enumerable.Range(0, list.RowCount).Any(Function(r) list.Cells(r, 2).Text = "EMPLOYEE ONE")
+                              End Function)
+        Assert.Empty(Ui.Messages)
+        Assert.Equal("550000", CStr(Sql("Select TotalTaxableIncome From `TDS_AnnualSalaryTDSTransaction_" & fy.Replace("-", "_") & "` Where AssesseeNo=" & no)))
+        Assert.True(reloaded)
     End Sub
 End Class
