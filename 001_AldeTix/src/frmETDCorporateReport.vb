@@ -128,7 +128,7 @@ ER:
             strSQL = "Select * From `" & strChallanTableName & "`" & _
                      " Where AssesseeNo = " & CStr(lnAssesseeNo) & _
                       " And ChallanID IN(" & strChallanID & ") " + _
-                      " Order by TDSSection,Convert(smalldatetime,DateOfDeposit,103)"
+                      " Order by TDSSection,str_to_date(DateOfDeposit,'%d/%m/%Y')"
         End If
 
         Dim dtbChallanList As DataTable = Connect.GetTable(strSQL)
@@ -300,7 +300,11 @@ ER:
                 If cboQuarter.SelectedIndex > 0 Then
                     strSQL = strSQL + " And Quarter ='" + cboQuarter.Text + "'"
                 End If
-                strSQL = strSQL + " Order By EmployeeName,Convert(smalldatetime,PaymentDate,103)"
+                If blnIsMySql = False Then
+                    strSQL = strSQL + " Order By EmployeeName,Convert(smalldatetime,PaymentDate,103)"
+                Else
+                    strSQL = strSQL + " Order By EmployeeName,str_to_date(PaymentDate,'%d/%m/%Y')"
+                End If
             Else
                 If blnIsMySql = False Then
                     strSQL = "Select *  " & _
@@ -317,7 +321,11 @@ ER:
                 If cboQuarter.SelectedIndex > 0 Then
                     strSQL = strSQL + " And Quarter ='" + cboQuarter.Text + "'"
                 End If
-                strSQL = strSQL + " Order By DeducteeName,Convert(smalldatetime,PaymentDate,103)"
+                If blnIsMySql = False Then
+                    strSQL = strSQL + " Order By DeducteeName,Convert(smalldatetime,PaymentDate,103)"
+                Else
+                    strSQL = strSQL + " Order By DeducteeName,str_to_date(PaymentDate,'%d/%m/%Y')"
+                End If
             End If
 
             Dim dtbDetail As DataTable = Connect.GetTable(strSQL)
@@ -896,7 +904,7 @@ ER:
                     strTableName = "`TDSForm144_NonResidentTDSTransaction_" & strTaxYear & "`"
                 End If
         End Select
-        If CheckTableExist(strTableName) = True Then
+        If CheckTableExist(strTableName.Replace("`", "")) = True Then
             If blnIsMySql = False Then
                 strSQL = "Select Distinct TagedChallanID as ChallanID " & _
                               " From [" & strTableName & "]" & _
@@ -1011,7 +1019,11 @@ ER:
             End If
             ' Rows must arrive grouped by name, then section. The loop below opens a new block
             ' each time either value changes.
-            strSQL = strSQL + " Order By EmployeeName,TDSSection,Convert(smalldatetime,PaymentDate,103)"
+            If blnIsMySql = False Then
+                strSQL = strSQL + " Order By EmployeeName,TDSSection,Convert(smalldatetime,PaymentDate,103)"
+            Else
+                strSQL = strSQL + " Order By EmployeeName,TDSSection,str_to_date(PaymentDate,'%d/%m/%Y')"
+            End If
         Else
             If blnIsMySql = False Then
                 strSQL = "Select *  " & _
@@ -1034,7 +1046,11 @@ ER:
             If cboDeducteeName.SelectedIndex > 0 Then
                 strSQL = strSQL + " And RTrim(Ltrim(DeducteeName)) ='" + cboDeducteeName.Text.Replace("'", "''") + "'"
             End If
-            strSQL = strSQL + " Order By DeducteeName,TDSSection,Convert(smalldatetime,PaymentDate,103)"
+            If blnIsMySql = False Then
+                strSQL = strSQL + " Order By DeducteeName,TDSSection,Convert(smalldatetime,PaymentDate,103)"
+            Else
+                strSQL = strSQL + " Order By DeducteeName,TDSSection,str_to_date(PaymentDate,'%d/%m/%Y')"
+            End If
         End If
         Dim dtbDetail As DataTable = Connect.GetTable(strSQL)
 

@@ -62,9 +62,8 @@ Public Class ReportTests
         End Try
     End Sub
 
-    <Fact>
-    Public Sub CorporateReportSumsTheChallansTaggedInTheReturn()
-        Dim no = Deductor.Selected()
+    ''' <summary>A challan and two Form 140 deductee rows tagged to it, as the return form and challan screen save them.</summary>
+    Private Shared Sub TaggedChallan(no As Long)
         Dim table = "TDSForm140_NonSalaryTDSTransaction_2026_2027"
         Sql("Delete From TDS_ComputationChallan Where AssesseeNo=" & no)
         Sql("Delete From " & table & " Where AssesseeNo=" & no)
@@ -72,6 +71,12 @@ Public Class ReportTests
         For Each amount In {"50000", "25000"}
             Sql("Insert Into " & table & " (AssesseeNo,Quarter,ReturnType,DeducteeName,PAN,TDSSection,PaymentDate,AmountPaid,TDS,TotalTDS,TagedChallanID,ChallanStatus) Values (" & no & ",'Q1','Original','SUPPLIER ONE','AAAPS1234S','94C','15/05/2026','" & amount & "','" & CInt(amount) \ 50 & "','" & CInt(amount) \ 50 & "'," & challan & ",'PreparedOrPaid')")
         Next
+    End Sub
+
+    <Fact>
+    Public Sub CorporateReportSumsTheChallansTaggedInTheReturn()
+        Dim no = Deductor.Selected()
+        TaggedChallan(no)
         Ui.Messages.Clear()
         Try
             Menu("CorporateReportToolStripMenuItem7")
@@ -87,6 +92,37 @@ Public Class ReportTests
             Assert.Equal({"07/06/2026", "00017", "", "0510308"}, rows(0).Skip(1).Take(4))
             Assert.Equal("Total", rows(1)(0))
             Assert.Equal(1500.0, CDbl(rows(1)(11)))
+        Finally
+            Deductor.CloseChildren()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CorporateReportDetailsTheChallanAndTheDeducteesPayments()
+        Dim no = Deductor.Selected()
+        TaggedChallan(no)
+        Ui.Messages.Clear()
+        Try
+            Menu("CorporateReportToolStripMenuItem7")
+            Dim shown = Ui.Run(Function()
+                                   Dim f = DefaultForm("frmETDCorporateReport")
+                                   Dim sheet = Field(Of SheetView)(f, "sprReport_Sheet1")
+                                   Dim all = Function() Enumerable.Range(0, sheet.RowCount).Select(Function(r) String.Join(",", Texts(sheet, r))).ToList()
+                                   Ctl(Of ComboBox)(f, "cboQuarter").SelectedIndex = 0
+                                   Ctl(Of ComboBox)(f, "cboReportOption").SelectedIndex = 1
+                                   Ctl(Of ComboBox)(f, "cboReportType").SelectedIndex = 1
+                                   Dim details = all()
+                                   Ctl(Of ComboBox)(f, "cboReportType").SelectedIndex = 2
+                                   Ctl(Of ComboBox)(f, "cboDeducteeName").SelectedIndex = 1
+                                   Return {details, all()}
+                               End Function)
+            Assert.True(Ui.Messages.Count = 0, String.Join(" | ", Ui.Messages))
+            ' Challan details: the challan under its section, then the payments made from it.
+            Assert.Contains(shown(0), Function(r) r.StartsWith("Date of Deposit : 07/06/2026"))
+            Assert.Equal(2, shown(0).Where(Function(r) r.StartsWith("SUPPLIER ONE,AAAPS1234S,15/05/2026")).Count())
+            ' Deductee detail: the deductee, its section, its two payments.
+            Assert.Contains("Deductee Name - SUPPLIER ONE [AAAPS1234S]", shown(1).Select(Function(r) r.Split(","c)(0)))
+            Assert.Equal(2, shown(1).Where(Function(r) r.StartsWith("15/05/2026,")).Count())
         Finally
             Deductor.CloseChildren()
         End Try
