@@ -305,6 +305,16 @@ L1:     MsgBox("Error at GalreRenTDS: CheckTDSOptionTable " & vbCrLf & Err.Descr
                       ") ON [PRIMARY]"
             cmd = New SqlCommand(strSQL, cnTPTDS)
             cmd.ExecuteNonQuery() : cmd = Nothing
+        Else
+            strSQL = "CREATE TABLE If Not EXISTS " & strTableName & "(" & _
+                        "ID bigint NOT NULL AUTO_INCREMENT," & _
+                        "SMSHostName nvarchar(100) NULL," & _
+                        "SMSUserID nvarchar(50) NULL," & _
+                        "SMSPassword nvarchar(50) NULL," & _
+                        "RememberUserID tinyint NULL," & _
+                        "RememberPassword tinyint NULL," & _
+                        "PRIMARY KEY (ID))"
+            Connect.RunSqlResumeNext(strSQL)
         End If
 L0:     Exit Sub
 L1:     MsgBox("Error at GalreRenTDS: CheckSMSOptionTable " & vbCrLf & Err.Description, MsgBoxStyle.Information)

@@ -491,8 +491,12 @@ ErrHandle:
 
         Dim strSQLQuery As String
         strSQLQuery = "Select * From TDS_SMSOption"
-        taSMSOption = New SqlDataAdapter(strSQLQuery, cnTPTDS)
-        taSMSOption.Fill(tblSMSOption)
+        If blnIsMySql Then
+            tblSMSOption = Connect.GetTable(strSQLQuery)
+        Else
+            taSMSOption = New SqlDataAdapter(strSQLQuery, cnTPTDS)
+            taSMSOption.Fill(tblSMSOption)
+        End If
         If tblSMSOption.Rows.Count > 0 Then
             rowSMSOption = tblSMSOption.Rows(0)
             strSMSHostName = IIf(IsDBNull(rowSMSOption("SMSHostName")), "", rowSMSOption("SMSHostName"))

@@ -26,7 +26,6 @@ Public Class frmSMS
     Dim intValidNosCount As Integer
     Dim ColsRefsInMsgText() As String
     Dim intColCount As Integer = 0
-    Dim cnTemplateDB As New OleDb.OleDbConnection
     Dim strSql As String
     Dim intStartCol As Integer
     Dim intEndCol As Integer

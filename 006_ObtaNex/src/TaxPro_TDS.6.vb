@@ -14,13 +14,16 @@ Partial Module GalreRen_TDS
         Dim strSqlQuery As String
 
         DataGateway.CheckDatabaseConnection()
-        ' On MySQL this table is never created, because the sys.Tables check below is SQL Server
-        ' only.
+        strTableName = "TDS_SMSOption"
+        ' The sys.Tables check below is SQL Server only: MySQL creates the table if it is missing.
         If blnIsMySql Then
+            strSqlQuery = "CREATE TABLE If Not EXISTS " & strTableName & "(ID bigint NOT NULL AUTO_INCREMENT," &
+            "SMSHostName nvarchar(100) NULL,SMSUserID nvarchar(50) NULL,SMSPassword nvarchar(50) NULL," &
+            "RememberUserID tinyint NULL,RememberPassword tinyint NULL,PRIMARY KEY (ID))"
+            Call RunSqlResumeNext(strSqlQuery)
             Exit Sub
         End If
 
-        strTableName = "TDS_SMSOption"
         strSqlQuery = "Select * from sys.Tables where name ='" & strTableName & "'"
         cmd = New SqlCommand(strSqlQuery, cnTPTDS)
         dtr = cmd.ExecuteReader

@@ -314,9 +314,13 @@ L3:
         tblSMSOpt = New DataTable
 
         strSQL = "Select * From TDS_SMSOption"
-        tdaSMSOpt = New SqlDataAdapter(strSQL, cnTPTDS)
+        If blnIsMySql Then
+            tblSMSOpt = GetTable(strSQL)
+        Else
+            tdaSMSOpt = New SqlDataAdapter(strSQL, cnTPTDS)
 
-        tdaSMSOpt.Fill(tblSMSOpt)
+            tdaSMSOpt.Fill(tblSMSOpt)
+        End If
         If tblSMSOpt.Rows.Count > 0 Then
             drSMSOpt = tblSMSOpt.Rows(0)
 

@@ -1719,3 +1719,11 @@ CREATE TABLE IF NOT EXISTS TDS_UserManagement (
   DeletionPassword nvarchar(100),
   PRIMARY KEY (ID)
 );
+
+CREATE TABLE IF NOT EXISTS TDS_SMSMaster (
+  ID bigint NOT NULL AUTO_INCREMENT,
+  SMSSubject nvarchar(100) NULL,
+  SMSText text NULL,
+  TempletId nvarchar(50) NULL,
+  PRIMARY KEY (ID)
+);
