@@ -533,7 +533,18 @@ L1:
         ' through Val and the FY has its quotes doubled, so neither can end the literal early.
         strStatement = "Select ID,(BeneficiaryName+' |'+RemittanceDate+'|'+str(RemittanceAmountPayableINR)) as BeneficiaryName " _
                         & " From TDS_Form15CBNew where AssesseeNo=" & Val(lblAssesseeNo.Text).ToString & " And FY ='" & lblFY.Text.Replace("'", "''") & "'"
-        dTable = GetTable(strStatement)
+        If blnIsMySql Then
+            ' MySQL joins text with CONCAT (NULL if any part is NULL, as '+' is) and has no str():
+            ' the amount is rounded and right-aligned in 10 characters as str() does.
+            Dim adp As New MySql.Data.MySqlClient.MySqlDataAdapter("Select ID,CONCAT(BeneficiaryName,' |',RemittanceDate,'|',LPAD(ROUND(RemittanceAmountPayableINR),10,' ')) as BeneficiaryName " _
+                        & " From TDS_Form15CBNew where AssesseeNo=@No And FY =@FY", cnTPTDSMySql)
+            adp.SelectCommand.Parameters.AddWithValue("@No", Val(lblAssesseeNo.Text))
+            adp.SelectCommand.Parameters.AddWithValue("@FY", lblFY.Text)
+            dTable = New DataTable
+            adp.Fill(dTable)
+        Else
+            dTable = GetTable(strStatement)
+        End If
         ' When nothing matches, the previous binding is left in place rather than cleared.
         If dTable.Rows.Count > 0 Then
             cboList.DataSource = dTable

@@ -1,5 +1,5 @@
-' Job 2 (15CB): the accountant's certificate from the Other TDS Form menu: filled, saved, written
-' as XML and read back from that XML.
+' Job 2 (15CB): the accountant's certificate from the Other TDS Form menu: filled, saved, listed
+' among the saved certificates, written as XML and read back from that XML.
 Public Class Form15CBTests
     <Fact>
     Public Sub Certificate_IsSavedWrittenAsXmlAndImported()
@@ -15,6 +15,8 @@ Public Class Form15CBTests
                    Press(f, "btnSave")
                End Sub)
         Assert.NotNull(Sql("Select AssesseeNo from TDS_Form15CBNew where AssesseeNo=" & no & " and RemitterName='" & remitter & "'"))
+        ' The saved certificate is listed by beneficiary, remittance date and amount.
+        Assert.True(Ui.Run(Function() Field(Of ComboBox)(f, "cboList").Text.StartsWith("Overseas Beneficiary |")), String.Join(" | ", Ui.Messages))
         AnswerFileDialog(xml)
         Ui.Run(Sub() Press(f, "btnGenerateXML"))
         Ui.Pump(500)
@@ -25,9 +27,7 @@ Public Class Form15CBTests
         Ui.Run(Sub() Press(f, "btnImportXML"))
         Ui.Pump(500)
         Assert.Equal(remitter, Ui.Run(Function() Field(Of Control)(f, "txtRemitterName").Text))
-        ' The saved-certificate list is read with SQL Server's str() and + (FillCombo, SQL kept as
-        ' given), which MySQL refuses: only the save, write and import steps are held to no error.
-        Assert.DoesNotContain(Ui.Messages, Function(m) m.Contains("SaveForm15CB") OrElse m.Contains("GenerateXML") OrElse m.Contains("ImportXML") OrElse m.Contains("ImportFromXML"))
+        Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error at"))
         File.Delete(xml)
         CloseForm("frmForm15CBNew")
     End Sub
