@@ -462,6 +462,13 @@ Partial Public Class frmForm61A
                 If intCountfile = 5000 Then
                     ' SqlBulkCopy built on an existing SqlConnection requires that connection to
                     ' be open already; it neither opens nor closes it.
+                    If blnIsMySql Then
+                        ' MySQL has no SqlBulkCopy: the buffered rows are inserted through an adapter on the
+                        ' same columns of the same table.
+                        Dim adpMy As New MySql.Data.MySqlClient.MySqlDataAdapter("Select " & String.Join(",", dt.Columns.Cast(Of DataColumn)().Select(Function(c) c.ColumnName)) & " From " & impDataTbl & " Where ID=-1", cnTPTDSMySql)
+                        Dim cbMy As New MySql.Data.MySqlClient.MySqlCommandBuilder(adpMy)
+                        adpMy.Update(dt)
+                    Else
                     Using sqlBulkCopy As SqlBulkCopy = New SqlBulkCopy(cnTPTDS)
                         If cboReturnType.Text = "Original" Then
                             sqlBulkCopy.ColumnMappings.Add("AssesseeNo", "AssesseeNo")
@@ -575,6 +582,7 @@ Partial Public Class frmForm61A
                         ' not matter, but every mapped name must exist in both dt and the table.
                         sqlBulkCopy.WriteToServer(dt, DataRowState.Added)
                     End Using
+                    End If
                     dt.Clear()
                     intCountfile = 0
                 End If
@@ -583,6 +591,13 @@ Partial Public Class frmForm61A
         End Using
         lblStatus.Text = "Please wait Updating Data in Database.."
         Application.DoEvents()
+        If blnIsMySql Then
+            ' MySQL has no SqlBulkCopy: the buffered rows are inserted through an adapter on the
+            ' same columns of the same table.
+            Dim adpMy As New MySql.Data.MySqlClient.MySqlDataAdapter("Select " & String.Join(",", dt.Columns.Cast(Of DataColumn)().Select(Function(c) c.ColumnName)) & " From " & impDataTbl & " Where ID=-1", cnTPTDSMySql)
+            Dim cbMy As New MySql.Data.MySqlClient.MySqlCommandBuilder(adpMy)
+            adpMy.Update(dt)
+        Else
         Using sqlBulkCopy As SqlBulkCopy = New SqlBulkCopy(cnTPTDS)
             If cboReturnType.Text = "Original" Then
                 sqlBulkCopy.ColumnMappings.Add("AssesseeNo", "AssesseeNo")
@@ -693,6 +708,7 @@ Partial Public Class frmForm61A
             sqlBulkCopy.DestinationTableName = "[" & impDataTbl & "]"
             sqlBulkCopy.WriteToServer(dt, DataRowState.Added)
         End Using
+        End If
         ' Clearing here drops the rows just written, so a later call starts from an empty buffer.
         dt.Clear()
         intCountfile = 0

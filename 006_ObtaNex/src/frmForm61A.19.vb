@@ -253,7 +253,13 @@ L_ADD:
             End While
             dr.Close()
         Else
-            Dim dr As MySqlDataReader = GetReaderMysql(sqlString)
+            ' MySQL has no Convert(int,...): the count is compared as it stands, as ValidateDateOld
+            ' does, and the values go as parameters.
+            DataGateway.CheckDatabaseConnection()
+            Dim cmdMy As New MySqlCommand("Select SrNo From " & "AIR_Form_61A_Trans_Detail_" & Replace(lblFY.Text, "-", "_") & "  WHERE AssesseeNo =@No AND ReturnType=@Type And JointTransPartyCount =0 And TransAmount >  0 ", cnTPTDSMySql)
+            cmdMy.Parameters.AddWithValue("@No", Val(lblAssesseeNo.Text))
+            cmdMy.Parameters.AddWithValue("@Type", cboReturnType.Text)
+            Dim dr As MySqlDataReader = cmdMy.ExecuteReader()
             While dr.Read()
                 lTransSrNo = IIf(IsDBNull(dr("SrNo")) = True, "", dr("SrNo"))
                 drNewRow = dtError.NewRow()

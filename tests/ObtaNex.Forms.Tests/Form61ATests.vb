@@ -1,7 +1,6 @@
 ' Job 6 (61A): the AIR return (up to FY 2015-16) from the SFT menu, as far as this machine allows:
-' its tab-delimited import writes through SqlBulkCopy and its validation uses SQL Server's
-' convert(), both SQL Server only (kept as given); generating the AIR file stops at the licence
-' check, which the unlicensed demo does not pass: no file is written.
+' its transactions are imported from a tab-delimited file, saved and validated; generating the AIR
+' file stops at the licence check, which the unlicensed demo does not pass: no file is written.
 Public Class Form61ATests
     <Fact>
     Public Sub AirFile_IsRefusedInTheUnlicensedDemo()
@@ -15,6 +14,49 @@ Public Class Form61ATests
         Ui.DialogHandler = handler
         Assert.Contains(Ui.Messages, Function(m) m.StartsWith("Your Demo Period is expired"))
         Assert.False(File.Exists(air))
+        CloseForm("frmForm61A")
+    End Sub
+
+    <Fact>
+    Public Sub ImportExcel_FillsTheTransactionsFromTheTabDelimitedFile()
+        Dim no = TheAssessee()
+        Dim f = OpenByMenu("AIRReturnToolStripMenuItem_Click", "frmForm61A")
+        Dim file = Path.Combine(Path.GetTempPath(), "h7-61A-" & DateTime.Now.Ticks & ".txt")
+        Dim line = Function(name As String, amount As String) String.Join(vbTab, {"1", "", "", "15/05/2015", name, "AAAPT1234T", "", "", "1", "", "", "", "", "PUNE", "MAHARASHTRA", "PUNE", "411001", "C", amount, "001"}.Concat(Enumerable.Repeat("", 10)))
+        IO.File.WriteAllLines(file, {"header", "header", "header", line("PARTY ONE", "1200000"), line("PARTY TWO", "1500000")})
+        AnswerFileDialog(file)
+        Dim listed = Ui.Run(Function()
+                                Press(f, "btnImportExcel")
+                                Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprTranDetail_Sheet1")
+                                Return {sheet.Cells(0, 4).Text, sheet.Cells(1, 4).Text}
+                            End Function)
+        IO.File.Delete(file)
+        Dim fy = Ui.Run(Function() Field(Of Control)(f, "lblFY").Text)
+        Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("frmForm61A") OrElse m.StartsWith("Error at"))
+        Assert.Equal({"PARTY ONE", "PARTY TWO"}, listed)
+        Assert.Equal(2700000.0, CDbl(Sql("Select Sum(TransAmount) From AIR_Form_61A_Trans_Detail_" & fy.Replace("-", "_") & " Where AssesseeNo=" & no)))
+        CloseForm("frmForm61A")
+    End Sub
+
+    <Fact>
+    Public Sub ValidateData_ListsTheSavedTransactionWithAnAmountButNoJointParty()
+        Dim f = OpenByMenu("AIRReturnToolStripMenuItem_Click", "frmForm61A")
+        Dim errors = Ui.Run(Function()
+                                Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprTranDetail_Sheet1")
+                                sheet.Cells(0, 4).Text = "PARTY ONE"
+                                sheet.Cells(0, 0).Value = 0
+                                sheet.Cells(0, 18).Value = 50000
+                                sheet.Cells(1, 4).Text = "PARTY TWO"
+                                sheet.Cells(1, 0).Value = 1
+                                sheet.Cells(1, 18).Value = 20000
+                                Press(f, "btnSave")
+                                Press(f, "btnValidateData")
+                                Dim list = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprError_Sheet1")
+                                Return Enumerable.Range(0, list.RowCount).Select(Function(r) list.Cells(r, 0).Text).ToList()
+                            End Function)
+        Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error at"))
+        Assert.Contains("Transaction Details Row No. :1 Joint Transaction Party Count must be >= 1 if Transaction Amount > 0", errors)
+        Assert.DoesNotContain("Transaction Details Row No. :2 Joint Transaction Party Count must be >= 1 if Transaction Amount > 0", errors)
         CloseForm("frmForm61A")
     End Sub
 End Class
