@@ -24,7 +24,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         If CheckTableExist(strSalaryComputationTable) = True Then
             ' The salary table contributes an empty NatureOfPayment. The loop below replaces it
             ' with fixed text for 92A, 92B and 92C.
-            mySQL = "Insert INTO TDS_TDSTCSSummary_3CD  (AssesseeNo,FY,SectionCode,NatureOfPayment) Select Distinct AssesseeNo, @FY, TDSSection,''  From " + strSalaryComputationTable + "" + " Where AssesseeNo = @AssesseeNo" + " And ReturnType='Original'" + " And IfNull(UpdationMode,'') Not IN ('Delete') " + " Order By TDSSection"
+            mySQL = "Insert INTO TDS_TDSTCSSummary_3CD  (AssesseeNo,FY,SectionCode,NatureOfPayment) Select Distinct AssesseeNo, @FY, TDSSection,''  From `" + strSalaryComputationTable + "`" + " Where AssesseeNo = @AssesseeNo" + " And ReturnType='Original'" + " And IfNull(UpdationMode,'') Not IN ('Delete') " + " Order By TDSSection"
             DataGateway.CheckDatabaseConnection()
             cmd = New MySqlCommand(mySQL, cnTPTDSMySql)
             cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -34,7 +34,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         End If
 
         If CheckTableExist(strNonSalaryComputationTable) = True Then
-            mySQL = "Insert INTO TDS_TDSTCSSummary_3CD  (AssesseeNo,FY,SectionCode,NatureOfPayment) Select Distinct AssesseeNo, @FY, TDSSection, NatureOfPayment  From " + strNonSalaryComputationTable + "" + " Where AssesseeNo = @AssesseeNo" + " And ReturnType='Original'" + " And IfNull(UpdationMode,'') Not IN ('Delete') " + " Order By TDSSection"
+            mySQL = "Insert INTO TDS_TDSTCSSummary_3CD  (AssesseeNo,FY,SectionCode,NatureOfPayment) Select Distinct AssesseeNo, @FY, TDSSection, NatureOfPayment  From `" + strNonSalaryComputationTable + "`" + " Where AssesseeNo = @AssesseeNo" + " And ReturnType='Original'" + " And IfNull(UpdationMode,'') Not IN ('Delete') " + " Order By TDSSection"
             DataGateway.CheckDatabaseConnection()
             cmd = New MySqlCommand(mySQL, cnTPTDSMySql)
             cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -44,7 +44,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         End If
 
         If CheckTableExist(strNonResidentComputationTable) = True Then
-            mySQL = "Insert INTO TDS_TDSTCSSummary_3CD  (AssesseeNo,FY,SectionCode,NatureOfPayment) Select Distinct AssesseeNo, @FY, TDSSection,NatureOfPayment  From " + strNonResidentComputationTable + "" + " Where AssesseeNo = @AssesseeNo" + " And ReturnType='Original'" + " And IfNull(UpdationMode,'') Not IN ('Delete') " + " Order By TDSSection"
+            mySQL = "Insert INTO TDS_TDSTCSSummary_3CD  (AssesseeNo,FY,SectionCode,NatureOfPayment) Select Distinct AssesseeNo, @FY, TDSSection,NatureOfPayment  From `" + strNonResidentComputationTable + "`" + " Where AssesseeNo = @AssesseeNo" + " And ReturnType='Original'" + " And IfNull(UpdationMode,'') Not IN ('Delete') " + " Order By TDSSection"
             DataGateway.CheckDatabaseConnection()
             cmd = New MySqlCommand(mySQL, cnTPTDSMySql)
             cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -54,7 +54,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         End If
 
         If CheckTableExist(strTCSComputationTable) = True Then
-            mySQL = "Insert INTO TDS_TDSTCSSummary_3CD  (AssesseeNo,FY,SectionCode,NatureOfPayment) Select Distinct AssesseeNo, @FY, TDSSection,NatureOfPayment  From " + strTCSComputationTable + "" + " Where AssesseeNo = @AssesseeNo" + " And ReturnType='Original'" + " And IfNull(UpdationMode,'') Not IN ('Delete') " + " Order By TDSSection"
+            mySQL = "Insert INTO TDS_TDSTCSSummary_3CD  (AssesseeNo,FY,SectionCode,NatureOfPayment) Select Distinct AssesseeNo, @FY, TDSSection,NatureOfPayment  From `" + strTCSComputationTable + "`" + " Where AssesseeNo = @AssesseeNo" + " And ReturnType='Original'" + " And IfNull(UpdationMode,'') Not IN ('Delete') " + " Order By TDSSection"
             DataGateway.CheckDatabaseConnection()
             cmd = New MySqlCommand(mySQL, cnTPTDSMySql)
             cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -138,7 +138,7 @@ Err_Handler:
 
             If CheckTableExist(strSalaryComputationTable) = True Then
                 ' Filters on AssesseeNo only. FY is not a condition in these salary queries.
-                mySQL = "Select IfNull(Sum(AmountPaid),0) as TotalAmtPaymentOrReceipt From " + strSalaryComputationTable + "" + " Where AssesseeNo = @AssesseeNo" + " And ReturnType='Original'" + " And IfNull(UpdationMode,'') Not IN ('Delete')" + " And TDSSection = @TDSSection"
+                mySQL = "Select IfNull(Sum(AmountPaid),0) as TotalAmtPaymentOrReceipt From `" + strSalaryComputationTable + "`" + " Where AssesseeNo = @AssesseeNo" + " And ReturnType='Original'" + " And IfNull(UpdationMode,'') Not IN ('Delete')" + " And TDSSection = @TDSSection"
                 DataGateway.CheckDatabaseConnection()
                 cmd = New MySqlCommand(mySQL, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -157,7 +157,7 @@ Err_Handler:
                 ' column 5 plus column 7. Example: a blank-code row of 100000 with tax 10000 and
                 ' an 'A' row of 50000 with tax 2000 give 150000, 100000 and 50000. Rows with zero
                 ' or null tax count in none of the three.
-                mySQL = "Select IfNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From " + strSalaryComputationTable + "" + " Where AssesseeNo = @AssesseeNo" + " And ReturnType='Original'" + " And IfNull(UpdationMode,'') Not IN ('Delete')" + " And TDSSection = @TDSSection" + " And Left(ReasonForDeduction,1) Not IN ('B','T','Y','S','Z','R') And IfNull(TotalTaxDeducted,0) > 0"
+                mySQL = "Select IfNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From `" + strSalaryComputationTable + "`" + " Where AssesseeNo = @AssesseeNo" + " And ReturnType='Original'" + " And IfNull(UpdationMode,'') Not IN ('Delete')" + " And TDSSection = @TDSSection" + " And Left(ReasonForDeduction,1) Not IN ('B','T','Y','S','Z','R') And IfNull(TotalTaxDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cmd = New MySqlCommand(mySQL, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -172,7 +172,7 @@ Err_Handler:
 
                 ' A null ReasonForDeduction makes the Not IN test null, so such rows are excluded
                 ' from columns 4, 5 and 6.
-                mySQL = "Select IfNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From " + strSalaryComputationTable + "" + " Where AssesseeNo = @AssesseeNo" + " And ReturnType='Original'" + " And IfNull(UpdationMode,'') Not IN ('Delete') " + " And TDSSection = @TDSSection" + " And Left(ReasonForDeduction,1) Not IN ('A','B','T','Y','S','Z','R') And IfNull(TotalTaxDeducted,0) > 0"
+                mySQL = "Select IfNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From `" + strSalaryComputationTable + "`" + " Where AssesseeNo = @AssesseeNo" + " And ReturnType='Original'" + " And IfNull(UpdationMode,'') Not IN ('Delete') " + " And TDSSection = @TDSSection" + " And Left(ReasonForDeduction,1) Not IN ('A','B','T','Y','S','Z','R') And IfNull(TotalTaxDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cmd = New MySqlCommand(mySQL, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -185,7 +185,7 @@ Err_Handler:
                 cmd = Nothing
 
 
-                mySQL = "Select IfNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOutOf6 From " + strSalaryComputationTable + "" + " Where AssesseeNo = @AssesseeNo" + " And ReturnType='Original'" + " And IfNull(UpdationMode,'') Not IN ('Delete')" + " And TDSSection = @TDSSection" + " And Left(ReasonForDeduction,1) Not IN ('A','B','T','Y','S','Z','R') And IfNull(TotalTaxDeducted,0) > 0"
+                mySQL = "Select IfNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOutOf6 From `" + strSalaryComputationTable + "`" + " Where AssesseeNo = @AssesseeNo" + " And ReturnType='Original'" + " And IfNull(UpdationMode,'') Not IN ('Delete')" + " And TDSSection = @TDSSection" + " And Left(ReasonForDeduction,1) Not IN ('A','B','T','Y','S','Z','R') And IfNull(TotalTaxDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cmd = New MySqlCommand(mySQL, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -197,7 +197,7 @@ Err_Handler:
                 drReader.Close()
                 cmd = Nothing
 
-                mySQL = "Select IfNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From " + strSalaryComputationTable + "" + " Where AssesseeNo = @AssesseeNo" + " And ReturnType='Original'" + " And IfNull(UpdationMode,'') Not IN ('Delete')" + " And TDSSection = @TDSSection" + " And Left(ReasonForDeduction,1) = 'A' And IfNull(TotalTaxDeducted,0) > 0"
+                mySQL = "Select IfNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From `" + strSalaryComputationTable + "`" + " Where AssesseeNo = @AssesseeNo" + " And ReturnType='Original'" + " And IfNull(UpdationMode,'') Not IN ('Delete')" + " And TDSSection = @TDSSection" + " And Left(ReasonForDeduction,1) = 'A' And IfNull(TotalTaxDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cmd = New MySqlCommand(mySQL, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -209,7 +209,7 @@ Err_Handler:
                 drReader.Close()
                 cmd = Nothing
 
-                mySQL = "Select IfNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOn8 From " + strSalaryComputationTable + "" + " Where AssesseeNo = @AssesseeNo" + " And ReturnType='Original'" + " And IfNull(UpdationMode,'') Not IN ('Delete')" + " And TDSSection = @TDSSection" + " And Left(ReasonForDeduction,1) = 'A' And IfNull(TotalTaxDeducted,0) > 0"
+                mySQL = "Select IfNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOn8 From `" + strSalaryComputationTable + "`" + " Where AssesseeNo = @AssesseeNo" + " And ReturnType='Original'" + " And IfNull(UpdationMode,'') Not IN ('Delete')" + " And TDSSection = @TDSSection" + " And Left(ReasonForDeduction,1) = 'A' And IfNull(TotalTaxDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cmd = New MySqlCommand(mySQL, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -223,7 +223,7 @@ Err_Handler:
 
                 ' Counts any row with tax and TagedChallanID = 0, whatever its reason code. A null
                 ' TagedChallanID does not equal 0, so such rows are left out.
-                mySQL = "Select IfNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From " + strSalaryComputationTable + "" + " Where AssesseeNo = @AssesseeNo" + " And ReturnType='Original'" + " And IfNull(UpdationMode,'') Not IN ('Delete') And TagedChallanID = 0" + " And TDSSection = @TDSSection" + " And IfNull(TotalTaxDeducted,0) > 0"
+                mySQL = "Select IfNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From `" + strSalaryComputationTable + "`" + " Where AssesseeNo = @AssesseeNo" + " And ReturnType='Original'" + " And IfNull(UpdationMode,'') Not IN ('Delete') And TagedChallanID = 0" + " And TDSSection = @TDSSection" + " And IfNull(TotalTaxDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cmd = New MySqlCommand(mySQL, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)

@@ -62,7 +62,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 ' around Sum makes an empty match return one row with 0, so Read succeeds and Val
                 ' adds nothing.
                 Dim stQuery As String = "Select IfNull(Sum(AmountPaid),0) as TotalAmtPaymentOrReceipt" & _
-                                        " From " + strNonSalaryComputationTable + "" & _
+                                        " From `" + strNonSalaryComputationTable + "`" & _
                                         " Where AssesseeNo = @AssesseeNo" & _
                                         " And ReturnType='Original'" & _
                                         " And IfNull(UpdationMode,'') Not IN ('Delete') " & _
@@ -85,7 +85,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 ' Rows whose reason code starts with B, T, Y, S, Z or R, or whose TDS is zero, are
                 ' left out. Rows coded 'A' count both here and in the lower-rate totals.
                 stQuery = "Select IfNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4" & _
-                          " From " + strNonSalaryComputationTable + "" & _
+                          " From `" + strNonSalaryComputationTable + "`" & _
                               " Where AssesseeNo = @AssesseeNo" & _
                               " And ReturnType='Original'" & _
                               " And IfNull(UpdationMode,'') Not IN ('Delete') " & _
@@ -109,7 +109,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 ' TDS 40, the total paid is 3000, out of 4 is 1000, out of 5 is 2000, out of 6 is
                 ' 40, out of 7 is 1000 and on 8 is 10.
                 stQuery = "Select IfNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5" & _
-                                    " From " + strNonSalaryComputationTable + "" & _
+                                    " From `" + strNonSalaryComputationTable + "`" & _
                                     " Where AssesseeNo = @AssesseeNo" & _
                                     " And ReturnType='Original'" & _
                                     " And IfNull(UpdationMode,'') Not IN ('Delete') " & _
@@ -131,7 +131,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 ' This must keep the same reason filter as the out-of-5 query so the tax matches
                 ' the amounts it was deducted on.
                 stQuery = "Select IfNull(Sum(TotalTDS),0) as AmtOfTaxDeductedOutOf6" & _
-                                    " From " + strNonSalaryComputationTable + "" & _
+                                    " From `" + strNonSalaryComputationTable + "`" & _
                                     " Where AssesseeNo = @AssesseeNo" & _
                                     " And ReturnType='Original'" & _
                                     " And IfNull(UpdationMode,'') Not IN ('Delete') " & _
@@ -151,7 +151,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 cmdMyCommandMySql = Nothing
 
                 stQuery = "Select IfNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7" & _
-                                        " From " + strNonSalaryComputationTable + "" & _
+                                        " From `" + strNonSalaryComputationTable + "`" & _
                                         " Where AssesseeNo = @AssesseeNo" & _
                                         " And ReturnType='Original'" & _
                                         " And IfNull(UpdationMode,'') Not IN ('Delete') " & _
@@ -171,7 +171,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 cmdMyCommandMySql = Nothing
 
                 stQuery = "Select IfNull(Sum(TotalTDS),0) as AmtOfTaxDeductedOn8" & _
-                                        " From " + strNonSalaryComputationTable + "" & _
+                                        " From `" + strNonSalaryComputationTable + "`" & _
                                         " Where AssesseeNo = @AssesseeNo" & _
                                         " And ReturnType='Original'" & _
                                         " And IfNull(UpdationMode,'') Not IN ('Delete') " & _
@@ -193,7 +193,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 ' A row counts as not deposited only while TagedChallanID is 0. The reason code is
                 ' not checked, so rows at full and lower rates both count.
                 stQuery = "Select IfNull(Sum(TotalTDS),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8" & _
-                            " From " + strNonSalaryComputationTable + "" & _
+                            " From `" + strNonSalaryComputationTable + "`" & _
                           " Where AssesseeNo = @AssesseeNo" & _
                           " And ReturnType='Original'" & _
                           " And IfNull(UpdationMode,'') Not IN ('Delete') And TagedChallanID = 0" & _

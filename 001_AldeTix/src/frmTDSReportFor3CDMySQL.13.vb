@@ -41,7 +41,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 ' Only original returns count. Rows whose UpdationMode is NULL are kept, because
                 ' IfNull turns them into '' and only 'Delete' is excluded. IfNull around Sum
                 ' returns 0 when no row matches, so Read still finds a row.
-                Dim strSQL As String = "Select IfNull(Sum(AmountPaid),0) as TotalAmtPaymentOrReceipt From " + strNonResidentComputationTable + "" + " Where AssesseeNo = @AssesseeNo" + " And ReturnType='Original'" + " And IfNull(UpdationMode,'') Not IN ('Delete') " + " And TDSSection = @TDSSection" + " And NatureOfPayment=@NatureOfPayment" + ""
+                Dim strSQL As String = "Select IfNull(Sum(AmountPaid),0) as TotalAmtPaymentOrReceipt From `" + strNonResidentComputationTable + "`" + " Where AssesseeNo = @AssesseeNo" + " And ReturnType='Original'" + " And IfNull(UpdationMode,'') Not IN ('Delete') " + " And TDSSection = @TDSSection" + " And NatureOfPayment=@NatureOfPayment" + ""
                 CheckDatabaseConnection()
                 cmd = New MySqlCommand(strSQL, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -56,7 +56,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
 
                 ' Unlike the paid total, this also skips rows with no tax. A NULL
                 ' ReasonForDeduction makes Left return NULL, and NOT IN then excludes the row.
-                strSQL = "Select IfNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From " + strNonResidentComputationTable + "" + " Where AssesseeNo = @AssesseeNo" + " And ReturnType='Original'" + " And IfNull(UpdationMode,'') Not IN ('Delete') " + " And TDSSection = @TDSSection" + " And NatureOfPayment=@NatureOfPayment" + "" + " And Left(ReasonForDeduction,1) Not IN ('B','T','Y','S','Z','R') And IfNull(TotalTDS,0) > 0"
+                strSQL = "Select IfNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From `" + strNonResidentComputationTable + "`" + " Where AssesseeNo = @AssesseeNo" + " And ReturnType='Original'" + " And IfNull(UpdationMode,'') Not IN ('Delete') " + " And TDSSection = @TDSSection" + " And NatureOfPayment=@NatureOfPayment" + "" + " And Left(ReasonForDeduction,1) Not IN ('B','T','Y','S','Z','R') And IfNull(TotalTDS,0) > 0"
                 CheckDatabaseConnection()
                 cmd = New MySqlCommand(strSQL, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -71,7 +71,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
 
                 ' This reason filter admits 'B' but not 'A', the reverse of the filter for column
                 ' 4.
-                strSQL = "Select IfNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From " + strNonResidentComputationTable + "" + " Where AssesseeNo = @AssesseeNo" + " And ReturnType='Original'" + " And IfNull(UpdationMode,'') Not IN ('Delete') " + " And TDSSection = @TDSSection" + " And NatureOfPayment=@NatureOfPayment" + "" + " And Left(ReasonForDeduction,1) Not IN ('A','T','Y','S','Z','R') And IfNull(TotalTDS,0) > 0"
+                strSQL = "Select IfNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From `" + strNonResidentComputationTable + "`" + " Where AssesseeNo = @AssesseeNo" + " And ReturnType='Original'" + " And IfNull(UpdationMode,'') Not IN ('Delete') " + " And TDSSection = @TDSSection" + " And NatureOfPayment=@NatureOfPayment" + "" + " And Left(ReasonForDeduction,1) Not IN ('A','T','Y','S','Z','R') And IfNull(TotalTDS,0) > 0"
                 CheckDatabaseConnection()
                 cmd = New MySqlCommand(strSQL, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -86,7 +86,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
 
                 ' Uses the same filter as column 5, so the tax here belongs to exactly those
                 ' payments.
-                strSQL = "Select IfNull(Sum(TotalTDS),0) as AmtOfTaxDeductedOutOf6 From " + strNonResidentComputationTable + "" + " Where AssesseeNo = @AssesseeNo" + " And ReturnType='Original'" + " And IfNull(UpdationMode,'') Not IN ('Delete') " + " And TDSSection = @TDSSection" + " And NatureOfPayment=@NatureOfPayment" + "" + " And Left(ReasonForDeduction,1) Not IN ('A','T','Y','S','Z','R') And IfNull(TotalTDS,0) > 0"
+                strSQL = "Select IfNull(Sum(TotalTDS),0) as AmtOfTaxDeductedOutOf6 From `" + strNonResidentComputationTable + "`" + " Where AssesseeNo = @AssesseeNo" + " And ReturnType='Original'" + " And IfNull(UpdationMode,'') Not IN ('Delete') " + " And TDSSection = @TDSSection" + " And NatureOfPayment=@NatureOfPayment" + "" + " And Left(ReasonForDeduction,1) Not IN ('A','T','Y','S','Z','R') And IfNull(TotalTDS,0) > 0"
                 CheckDatabaseConnection()
                 cmd = New MySqlCommand(strSQL, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -100,7 +100,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 cmd = Nothing
 
                 ' Only reason 'A' rows count here, the ones left out of column 5.
-                strSQL = "Select IfNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From " + strNonResidentComputationTable + "" + " Where AssesseeNo = @AssesseeNo" + " And ReturnType='Original'" + " And IfNull(UpdationMode,'') Not IN ('Delete') " + " And TDSSection = @TDSSection" + " And NatureOfPayment=@NatureOfPayment" + "" + " And Left(ReasonForDeduction,1) = 'A' And IfNull(TotalTDS,0) > 0"
+                strSQL = "Select IfNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From `" + strNonResidentComputationTable + "`" + " Where AssesseeNo = @AssesseeNo" + " And ReturnType='Original'" + " And IfNull(UpdationMode,'') Not IN ('Delete') " + " And TDSSection = @TDSSection" + " And NatureOfPayment=@NatureOfPayment" + "" + " And Left(ReasonForDeduction,1) = 'A' And IfNull(TotalTDS,0) > 0"
                 CheckDatabaseConnection()
                 cmd = New MySqlCommand(strSQL, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -114,7 +114,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 cmd = Nothing
 
                 ' Uses the same filter as column 7, so the tax matches those payments.
-                strSQL = "Select IfNull(Sum(TotalTDS),0) as AmtOfTaxDeductedOn8 From " + strNonResidentComputationTable + "" + " Where AssesseeNo = @AssesseeNo" + " And ReturnType='Original'" + " And IfNull(UpdationMode,'') Not IN ('Delete') " + " And TDSSection = @TDSSection" + " And NatureOfPayment=@NatureOfPayment" + "" + " And Left(ReasonForDeduction,1) = 'A' And IfNull(TotalTDS,0) > 0"
+                strSQL = "Select IfNull(Sum(TotalTDS),0) as AmtOfTaxDeductedOn8 From `" + strNonResidentComputationTable + "`" + " Where AssesseeNo = @AssesseeNo" + " And ReturnType='Original'" + " And IfNull(UpdationMode,'') Not IN ('Delete') " + " And TDSSection = @TDSSection" + " And NatureOfPayment=@NatureOfPayment" + "" + " And Left(ReasonForDeduction,1) = 'A' And IfNull(TotalTDS,0) > 0"
                 CheckDatabaseConnection()
                 cmd = New MySqlCommand(strSQL, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -130,7 +130,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 ' There is no reason filter, so rows behind both column 6 and column 8 count. A
                 ' row counts only when TagedChallanID is exactly 0, so a NULL value is not
                 ' counted.
-                strSQL = "Select IfNull(Sum(TotalTDS),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From " + strNonResidentComputationTable + "" + " Where AssesseeNo = @AssesseeNo" + " And ReturnType='Original'" + " And IfNull(UpdationMode,'') Not IN ('Delete') And TagedChallanID = 0" + " And TDSSection = @TDSSection" + " And NatureOfPayment=@NatureOfPayment" + "" + " And IfNull(TotalTDS,0) > 0"
+                strSQL = "Select IfNull(Sum(TotalTDS),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From `" + strNonResidentComputationTable + "`" + " Where AssesseeNo = @AssesseeNo" + " And ReturnType='Original'" + " And IfNull(UpdationMode,'') Not IN ('Delete') And TagedChallanID = 0" + " And TDSSection = @TDSSection" + " And NatureOfPayment=@NatureOfPayment" + "" + " And IfNull(TotalTDS,0) > 0"
                 CheckDatabaseConnection()
                 cmd = New MySqlCommand(strSQL, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)

@@ -24,7 +24,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         If GalreRen_TDS.CheckTableExist(strTCSComputationTable) = False Then Exit Sub
         ' This total has no ReasonForDeduction or TotalTDS filter, so rows with zero tax are
         ' counted too. A NULL UpdationMode becomes '' and the row is kept.
-        strSelQuery = "Select IfNull(Sum(AmountPaid),0) as TotalAmtPaymentOrReceipt" & " From " & strTCSComputationTable & _
+        strSelQuery = "Select IfNull(Sum(AmountPaid),0) as TotalAmtPaymentOrReceipt" & " From `" & strTCSComputationTable & "`" & _
         " Where AssesseeNo = @AssesseeNo" & " And ReturnType='Original'" & " And IfNull(UpdationMode,'') Not IN ('Delete') " & " And TDSSection = @TDSSection And NatureOfPayment = @NatureOfPayment"
         CheckDatabaseConnection()
         MyComm = New MySql.Data.MySqlClient.MySqlCommand(strSelQuery, cnTPTDSMySql)
@@ -40,7 +40,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         ' This keeps 'A' rows and drops 'B' rows. The next query does the reverse. A NULL
         ' ReasonForDeduction makes Left(...) NULL, NOT IN then yields NULL, and the row is
         ' excluded from every filtered total.
-        strSelQuery = "Select IfNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4" & " From " & strTCSComputationTable & _
+        strSelQuery = "Select IfNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4" & " From `" & strTCSComputationTable & "`" & _
         " Where AssesseeNo = @AssesseeNo" & " And ReturnType='Original'" & " And IfNull(UpdationMode,'') Not IN ('Delete') " & " And TDSSection = @TDSSection And NatureOfPayment = @NatureOfPayment" & " And Left(ReasonForDeduction,1) Not IN ('B','T','Y','S','Z','R') And IfNull(TotalTDS,0) > 0"
         CheckDatabaseConnection()
         MyComm = New MySql.Data.MySqlClient.MySqlCommand(strSelQuery, cnTPTDSMySql)
@@ -53,7 +53,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         MyComm = Nothing
 
         ' Same filter as the tax total below, so that figure is the tax on exactly these rows.
-        strSelQuery = "Select IfNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5" & " From " & strTCSComputationTable & _
+        strSelQuery = "Select IfNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5" & " From `" & strTCSComputationTable & "`" & _
         " Where AssesseeNo = @AssesseeNo" & " And ReturnType='Original'" & " And IfNull(UpdationMode,'') Not IN ('Delete') " & " And TDSSection = @TDSSection And NatureOfPayment = @NatureOfPayment" & " And Left(ReasonForDeduction,1) Not IN ('A','T','Y','S','Z','R') And IfNull(TotalTDS,0) > 0"
         CheckDatabaseConnection()
         MyComm = New MySql.Data.MySqlClient.MySqlCommand(strSelQuery, cnTPTDSMySql)
@@ -65,7 +65,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         MyReader.Close()
         MyComm = Nothing
 
-        strSelQuery = "Select IfNull(Sum(TotalTDS),0) as AmtOfTaxDeductedOutOf6" & " From " & strTCSComputationTable & _
+        strSelQuery = "Select IfNull(Sum(TotalTDS),0) as AmtOfTaxDeductedOutOf6" & " From `" & strTCSComputationTable & "`" & _
         " Where AssesseeNo = @AssesseeNo" & " And ReturnType='Original'" & " And IfNull(UpdationMode,'') Not IN ('Delete') " & " And TDSSection = @TDSSection And NatureOfPayment = @NatureOfPayment" & " And Left(ReasonForDeduction,1) Not IN ('A','T','Y','S','Z','R') And IfNull(TotalTDS,0) > 0"
         CheckDatabaseConnection()
         MyComm = New MySql.Data.MySqlClient.MySqlCommand(strSelQuery, cnTPTDSMySql)
@@ -79,7 +79,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
 
         ' Only 'A' rows are counted here, which is the complement of the 'A' exclusion used for
         ' the specified-rate totals.
-        strSelQuery = "Select IfNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7" & " From " & strTCSComputationTable & _
+        strSelQuery = "Select IfNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7" & " From `" & strTCSComputationTable & "`" & _
         " Where AssesseeNo = @AssesseeNo" & " And ReturnType='Original'" & " And IfNull(UpdationMode,'') Not IN ('Delete') " & " And TDSSection = @TDSSection And NatureOfPayment = @NatureOfPayment" & " And Left(ReasonForDeduction,1) = 'A' And IfNull(TotalTDS,0) > 0"
         CheckDatabaseConnection()
         MyComm = New MySql.Data.MySqlClient.MySqlCommand(strSelQuery, cnTPTDSMySql)
@@ -91,7 +91,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         MyReader.Close()
         MyComm = Nothing
 
-        strSelQuery = "Select IfNull(Sum(TotalTDS),0) as AmtOfTaxDeductedOn8" & " From " & strTCSComputationTable & _
+        strSelQuery = "Select IfNull(Sum(TotalTDS),0) as AmtOfTaxDeductedOn8" & " From `" & strTCSComputationTable & "`" & _
         " Where AssesseeNo = @AssesseeNo" & " And ReturnType='Original'" & " And IfNull(UpdationMode,'') Not IN ('Delete') " & " And TDSSection = @TDSSection And NatureOfPayment = @NatureOfPayment" & " And Left(ReasonForDeduction,1) = 'A' And IfNull(TotalTDS,0) > 0"
         CheckDatabaseConnection()
         MyComm = New MySql.Data.MySqlClient.MySqlCommand(strSelQuery, cnTPTDSMySql)
@@ -105,7 +105,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
 
         ' No ReasonForDeduction filter applies here, so rows of every reason with TagedChallanID =
         ' 0 are summed. A NULL TagedChallanID is not counted.
-        strSelQuery = "Select IfNull(Sum(TotalTDS),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8" & " From " & strTCSComputationTable & _
+        strSelQuery = "Select IfNull(Sum(TotalTDS),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8" & " From `" & strTCSComputationTable & "`" & _
         " Where AssesseeNo = @AssesseeNo" & " And ReturnType='Original'" & " And IfNull(UpdationMode,'') Not IN ('Delete') And TagedChallanID = 0" & " And TDSSection = @TDSSection And NatureOfPayment = @NatureOfPayment" & " And IfNull(TotalTDS,0) > 0"
         CheckDatabaseConnection()
         MyComm = New MySql.Data.MySqlClient.MySqlCommand(strSelQuery, cnTPTDSMySql)
