@@ -1,6 +1,6 @@
-' SMS to the assessees in the client list (its menu): with no SMS account kept, the login form asks
-' for one, then the SMS form takes the listed assessees' mobile numbers and its preview lists one
-' message for each (the SMS gateway itself can't be reached here).
+' SMS to the assessees in the client list (its menu; 006's test project links this file): with no
+' SMS account kept, the login form asks for one, then the SMS form takes the listed assessees'
+' mobile numbers and its preview lists one message for each (the SMS gateway can't be reached here).
 Public Class SmsTests
     <Fact>
     Public Sub PreviewListsAMessageForEachListedAssesseeWithAMobileNumber()
@@ -11,27 +11,27 @@ Public Class SmsTests
         Ui.Run(Sub()
                    Dim list = DefaultForm("frmAssesseeIndex")
                    For Each i In {1, 2}
-                       Ctl(Of Button)(list, "btnAdd").PerformClick()
-                       Ctl(Of TextBox)(list, "txtPAN").Text = "ZQXPS" & ((n + i) Mod 10000).ToString("0000") & "K"
-                       Ctl(Of TextBox)(list, "txtTAN").Text = "PNES1234" & i & "Q"
-                       Ctl(Of TextBox)(list, "txtFName").Text = "SMS"
-                       Ctl(Of TextBox)(list, "txtLName").Text = "ASSESSEE " & i
-                       Ctl(Of TextBox)(list, "txtCity").Text = city
-                       Ctl(Of TextBox)(list, "txtMobile1").Text = "987650000" & i
-                       Ctl(Of Button)(list, "btnSave").PerformClick()
+                       Field(Of Button)(list, "btnAdd").PerformClick()
+                       Field(Of TextBox)(list, "txtPAN").Text = "ZQXPS" & ((n + i) Mod 10000).ToString("0000") & "K"
+                       Field(Of TextBox)(list, "txtTAN").Text = "PNES1234" & i & "Q"
+                       Field(Of TextBox)(list, "txtFName").Text = "SMS"
+                       Field(Of TextBox)(list, "txtLName").Text = "ASSESSEE " & i
+                       Field(Of TextBox)(list, "txtCity").Text = city
+                       Field(Of TextBox)(list, "txtMobile1").Text = "987650000" & i
+                       Field(Of Button)(list, "btnSave").PerformClick()
                    Next
-                   Ctl(Of TextBox)(list, "txtSearch").Text = city
+                   Field(Of TextBox)(list, "txtSearch").Text = city
                    Field(Of ToolStripMenuItem)(list, "CityToolStripMenuItem").PerformClick()
                    Field(Of ToolStripMenuItem)(list, "SendSMSToAllInListToolStripMenuItem").PerformClick()
                    Dim login = DefaultForm("frmLogin")
-                   Ctl(Of TextBox)(login, "txtUserID").Text = "TDSUSER"
-                   Ctl(Of TextBox)(login, "txtPassword").Text = "secret"
-                   Ctl(Of Button)(login, "btnProceed").PerformClick()
+                   Field(Of TextBox)(login, "txtUserID").Text = "TDSUSER"
+                   Field(Of TextBox)(login, "txtPassword").Text = "secret"
+                   Field(Of Button)(login, "btnProceed").PerformClick()
                End Sub)
         Dim kept = Ui.DialogHandler
         Dim rows As List(Of String) = Nothing
         Ui.DialogHandler = Function(d As Form)
-                               If d.GetType().Name <> "frmPreviewSMS" Then Return kept(d)
+                               If d.GetType().Name <> "frmPreviewSMS" Then Return kept IsNot Nothing AndAlso kept(d)
                                Dim grid = Field(Of DataGridView)(d, "dgvSMS")
                                rows = grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(1).Value) & " " & CStr(r.Cells(2).Value)).ToList()
                                d.Close()
@@ -40,8 +40,8 @@ Public Class SmsTests
         Try
             Ui.Run(Sub()
                        Dim sms = DefaultForm("frmSMS")
-                       Ctl(Of TextBox)(sms, "txtMsgText").Text = "Your TDS return is filed."
-                       Ctl(Of Button)(sms, "btnPreview").PerformClick()
+                       Field(Of TextBox)(sms, "txtMsgText").Text = "Your TDS return is filed."
+                       Field(Of Button)(sms, "btnPreview").PerformClick()
                        sms.Close()
                    End Sub)
         Finally
