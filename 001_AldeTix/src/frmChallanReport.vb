@@ -123,40 +123,40 @@ Public Class frmChallanReport
         If cboForm.Text = "140" Then
             If cboQuater.Text = "All" Then
                 For Each Quater In strQuaters
-                    strTable1 = "TDS140_Form26QChallan_" & strTY & "_" & Quater
-                    strTable2 = "TDS_Form140_26QTDS_" & strTY & "_" & Quater
+                    strTable1 = "TDS_ComputationChallan"
+                    strTable2 = "TDSForm140_NonSalaryTDSTransaction_" & strTY
 
                     If GalreRen_TDS.CheckTableExist(strTable1) = True And GalreRen_TDS.CheckTableExist(strTable2) = True Then
-                        ' For forms 140, 143 and 144, deduction rows point at a slip through
-                        ' ChallanRowNo, and the utilized amount is the sum of their
-                        ' TotalTaxDeposited.
+                        ' For form 140, deduction rows of the year table point at their challan
+                        ' in TDS_ComputationChallan through TagedChallanID, and the utilized
+                        ' amount is the sum of their TotalTDS.
                         strQuery = "SELECT " &
                    "'" & Quater & "' AS Quarter, " &
-                   " C.SrNo, " &
+                   " C.ChallanID AS SrNo, " &
                    " C.TDS, " &
                    " C.Interest, " &
                    " C.Fees, " &
                    " C.Other, " &
                    " C.TotalTaxDeposited AS ChallanAmount, " &
-                   " C.ModeOfDeposit, " &
-                   " C.BankBranchCodeReceiptNo AS BSRCode, " &
-                   " C.ChallanDDOSNo AS ChallanNo, " &
-                   " C.DateOfChallan, " &
+                   " C.ModeOfDeposite AS ModeOfDeposit, " &
+                   " C.BSRCode AS BSRCode, " &
+                   " C.ChallanNo AS ChallanNo, " &
+                   " C.DateOfDeposit AS DateOfChallan, " &
                    " C.MinorHead, " &
                    " COALESCE(T.UtilizedAmount,0) AS UtilizedAmount, " &
                    " C.TDS - COALESCE(T.UtilizedAmount,0) AS BalanceAmount " &
                    "FROM " & strTable1 & " C " &
                    "LEFT JOIN ( " &
-                   "   SELECT ChallanRowNo, " &
-                   "          SUM(TotalTaxDeposited) AS UtilizedAmount " &
+                   "   SELECT TagedChallanID, " &
+                   "          SUM(TotalTDS) AS UtilizedAmount " &
                    "   FROM " & strTable2 & " " &
                    "  WHERE AssesseeNo = " & GalreRen_TDS.lnAssesseeNo & " " &
-                   "    AND ReturnType = '" & strReturnType & "' " &
-                   "   GROUP BY ChallanRowNo " &
-                   ") T ON C.SrNo = T.ChallanRowNo " &
+                   "    AND ReturnType = '" & strReturnType & "' AND Quarter = '" & Quater & "' " &
+                   "   GROUP BY TagedChallanID " &
+                   ") T ON C.ChallanID = T.TagedChallanID " &
                    "WHERE C.AssesseeNo = " & GalreRen_TDS.lnAssesseeNo & " " &
-                   " AND C.ReturnType = '" & strReturnType & "' " &
-                   "ORDER BY C.DateOfChallan"
+                   " AND C.ReturnType = '" & strReturnType & "' AND C.Quarter = '" & Quater & "' AND C.FormType = '140' AND C.FY = '" & cboTY.Text & "' " &
+                   "ORDER BY C.DateOfDeposit"
 
                         Dim dtChallanSub As DataTable = Connect.GetTable(strQuery)
                         If IsNothing(dtChallan) Then
@@ -167,36 +167,36 @@ Public Class frmChallanReport
                     End If
                 Next
             Else
-                strTable1 = "TDS140_Form26QChallan_" & strTY & "_" & cboQuater.Text
-                strTable2 = "TDS_Form140_26QTDS_" & strTY & "_" & cboQuater.Text
+                strTable1 = "TDS_ComputationChallan"
+                strTable2 = "TDSForm140_NonSalaryTDSTransaction_" & strTY
                 If GalreRen_TDS.CheckTableExist(strTable1) = True And GalreRen_TDS.CheckTableExist(strTable2) = True Then
                     strQuery = "SELECT " &
                    "'" & cboQuater.Text & "' AS Quarter, " &
-                   " C.SrNo, " &
+                   " C.ChallanID AS SrNo, " &
                    " C.TDS, " &
                    " C.Interest, " &
                    " C.Fees, " &
                    " C.Other, " &
                    " C.TotalTaxDeposited AS ChallanAmount, " &
-                   " C.ModeOfDeposit, " &
-                   " C.BankBranchCodeReceiptNo AS BSRCode, " &
-                   " C.ChallanDDOSNo AS ChallanNo, " &
-                   " C.DateOfChallan, " &
+                   " C.ModeOfDeposite AS ModeOfDeposit, " &
+                   " C.BSRCode AS BSRCode, " &
+                   " C.ChallanNo AS ChallanNo, " &
+                   " C.DateOfDeposit AS DateOfChallan, " &
                    " C.MinorHead, " &
                    " COALESCE(T.UtilizedAmount,0) AS UtilizedAmount, " &
                    " C.TDS - COALESCE(T.UtilizedAmount,0) AS BalanceAmount " &
                    "FROM " & strTable1 & " C " &
                    "LEFT JOIN ( " &
-                   "   SELECT ChallanRowNo, " &
-                   "          SUM(TotalTaxDeposited) AS UtilizedAmount " &
+                   "   SELECT TagedChallanID, " &
+                   "          SUM(TotalTDS) AS UtilizedAmount " &
                    "   FROM " & strTable2 & " " &
                    "  WHERE AssesseeNo = " & GalreRen_TDS.lnAssesseeNo & " " &
-                   "    AND ReturnType = '" & strReturnType & "' " &
-                   "   GROUP BY ChallanRowNo " &
-                   ") T ON C.SrNo = T.ChallanRowNo " &
+                   "    AND ReturnType = '" & strReturnType & "' AND Quarter = '" & cboQuater.Text & "' " &
+                   "   GROUP BY TagedChallanID " &
+                   ") T ON C.ChallanID = T.TagedChallanID " &
                    "WHERE C.AssesseeNo = " & GalreRen_TDS.lnAssesseeNo & " " &
-                   " AND C.ReturnType = '" & strReturnType & "' " &
-                   "ORDER BY C.DateOfChallan"
+                   " AND C.ReturnType = '" & strReturnType & "' AND C.Quarter = '" & cboQuater.Text & "' AND C.FormType = '140' AND C.FY = '" & cboTY.Text & "' " &
+                   "ORDER BY C.DateOfDeposit"
 
                     dtChallan = Connect.GetTable(strQuery)
                 Else

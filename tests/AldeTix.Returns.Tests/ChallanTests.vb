@@ -98,33 +98,27 @@ Public Class ChallanTests
     <Fact>
     Public Sub ConsumedAndBalanceReport_SetsWhatTheDeducteesUsedAgainstEachChallan()
         Dim no = Deductor.Selected()
-        ' A saved Form 140 quarter of a year of its own (the tables the return keeps per quarter):
-        ' one challan of 10000 tax, two deductee rows paid from it.
-        Dim challans = "TDS140_Form26QChallan_2019_2020_Q1", deductees = "TDS_Form140_26QTDS_2019_2020_Q1"
-        Sql("Drop Table If Exists " & challans) : Sql("Drop Table If Exists " & deductees)
-        Sql("Create Table " & challans & " (AssesseeNo bigint, ReturnType varchar(20), SrNo int, TDS double, Interest double, Fees double, Other double, TotalTaxDeposited double, ModeOfDeposit varchar(5), BankBranchCodeReceiptNo varchar(10), ChallanDDOSNo varchar(10), DateOfChallan varchar(10), MinorHead varchar(5))")
-        Sql("Create Table " & deductees & " (AssesseeNo bigint, ReturnType varchar(20), ChallanRowNo int, TotalTaxDeposited double)")
-        Try
-            Sql("Insert Into " & challans & " Values (" & no & ", 'Original', 1, 10000, 100, 0, 0, 10100, 'B', '0510001', '00017', '07/05/2019', '200')")
-            Sql("Insert Into " & deductees & " Values (" & no & ", 'Original', 1, 6000), (" & no & ", 'Original', 1, 1500), (" & no & ", 'Revised', 1, 900)")
-            Ui.Messages.Clear()
-            Dim row = Ui.Run(Function()
-                                 Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "ChallanReportToolStripMenuItem").PerformClick()
-                                 Dim f = DefaultForm("frmChallanReport")
-                                 Ctl(Of ComboBox)(f, "cboTY").Text = "2019-2020"
-                                 Ctl(Of ComboBox)(f, "cboReturnType").Text = "Original"
-                                 Ctl(Of ComboBox)(f, "cboQuater").Text = "Q1"
-                                 Ctl(Of ComboBox)(f, "cboForm").Text = "140"
-                                 Ctl(Of Button)(f, "btnViewData").PerformClick()
-                                 Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprChallan_Sheet1")
-                                 Return {sheet.Cells(0, 9).Text, CStr(Val(sheet.Cells(0, 12).Value)), CStr(Val(sheet.Cells(0, 13).Value)), sheet.Rows(0).BackColor.Name}
-                             End Function)
-            ' Only the original return's rows count as used; the balance row is marked green.
-            Assert.Equal({"00017", "7500", "2500", "LightGreen"}, row)
-            Assert.Equal({"Data load successfully."}, Ui.Messages)
-        Finally
-            Sql("Drop Table If Exists " & challans) : Sql("Drop Table If Exists " & deductees)
-            Deductor.CloseChildren()
-        End Try
+        Returns.Clear(no)
+        ' A Form 140 quarter saved through the return: two deductee rows (tax 1000 and 500) and a
+        ' challan prepared for them, whose deposit is then raised to 10000 in its challan grid.
+        Dim f = Returns.Form140(50000, 25000)
+        Returns.PrepareChallan(f)
+        Ui.Run(Sub() Challans.Enter(f, "94C", 10000, "07/06/2026"))
+        Ui.Messages.Clear()
+        Dim row = Ui.Run(Function()
+                             Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "ChallanReportToolStripMenuItem").PerformClick()
+                             Dim r = DefaultForm("frmChallanReport")
+                             Ctl(Of ComboBox)(r, "cboTY").Text = "2026-2027"
+                             Ctl(Of ComboBox)(r, "cboReturnType").Text = "Original"
+                             Ctl(Of ComboBox)(r, "cboQuater").Text = "Q1"
+                             Ctl(Of ComboBox)(r, "cboForm").Text = "140"
+                             Ctl(Of Button)(r, "btnViewData").PerformClick()
+                             Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(r, "sprChallan_Sheet1")
+                             Return {CStr(sheet.RowCount), sheet.Cells(0, 9).Text, CStr(Val(sheet.Cells(0, 12).Value)), CStr(Val(sheet.Cells(0, 13).Value)), sheet.Rows(0).BackColor.Name}
+                         End Function)
+        ' The rows tagged to the challan count as used; the balance row is marked green.
+        Assert.Equal({"1", "12345", "1500", "8500", "LightGreen"}, row)
+        Assert.Equal({"Data load successfully."}, Ui.Messages)
+        Deductor.CloseChildren()
     End Sub
 End Class
