@@ -9,27 +9,28 @@ Imports Newtonsoft.Json.Linq
 Partial Public Class frmAssesseeIndex
     ''' <summary>
     ''' Refreshes the tick marks for the client selected in lstList and the year in cboFY. Each
-    ''' quarterly form keeps one table per year and quarter. A missing or empty table therefore
-    ''' means nothing was entered for that period, and both of its marks are cleared.
+    ''' quarterly form keeps one table per year, its rows marked by quarter. A missing table or no
+    ''' rows of the quarter therefore means nothing was entered for that period, and both of its
+    ''' marks are cleared.
     ''' </summary>
     Private Sub LoadDataStatusOfAssessee()
 
         Dim strTableName As String = ""
         'TDS 24Q Statusloop 
-        strTableName = "TDS138_Form24QChallan_" & cboFY.Text.Replace("-", "_") & "_Q1"
-        ' Example: a cboFY of "2026-2027" gives TDS138_Form24QChallan_2026_2027_Q1. The table is
+        strTableName = "TDSForm138_SalaryTDSTransaction_" & cboFY.Text.Replace("-", "_")
+        ' Example: a cboFY of "2026-2027" gives TDSForm138_SalaryTDSTransaction_2026_2027. The table is
         ' checked first so that the data queries never run against a table that is not there.
         If CheckTableExist(strTableName) = True Then
             ' An empty return type asks whether the client has any row at all. Only then are
             ' Original and Revised checked separately, each setting its own mark, so both marks of
             ' a quarter are always written.
-            If CheckTDSDataExist(strTableName, "") = True Then
-                If CheckTDSDataExist(strTableName, "Original") = True Then
+            If CheckTDSDataExist(strTableName, "", "Q1") = True Then
+                If CheckTDSDataExist(strTableName, "Original", "Q1") = True Then
                     lbl24Q1.Text = "ü"
                 Else
                     lbl24Q1.Text = ""
                 End If
-                If CheckTDSDataExist(strTableName, "Revised") = True Then
+                If CheckTDSDataExist(strTableName, "Revised", "Q1") = True Then
                     lbl24Q1R.Text = "ü"
                 Else
                     lbl24Q1R.Text = ""
@@ -43,15 +44,15 @@ Partial Public Class frmAssesseeIndex
             lbl24Q1R.Text = ""
         End If
 
-        strTableName = "TDS138_Form24QChallan_" & cboFY.Text.Replace("-", "_") & "_Q2"
+        strTableName = "TDSForm138_SalaryTDSTransaction_" & cboFY.Text.Replace("-", "_")
         If CheckTableExist(strTableName) = True Then
-            If CheckTDSDataExist(strTableName, "") = True Then
-                If CheckTDSDataExist(strTableName, "Original") = True Then
+            If CheckTDSDataExist(strTableName, "", "Q2") = True Then
+                If CheckTDSDataExist(strTableName, "Original", "Q2") = True Then
                     lbl24Q2.Text = "ü"
                 Else
                     lbl24Q2.Text = ""
                 End If
-                If CheckTDSDataExist(strTableName, "Revised") = True Then
+                If CheckTDSDataExist(strTableName, "Revised", "Q2") = True Then
                     lbl24Q2R.Text = "ü"
                 Else
                     lbl24Q2R.Text = ""
@@ -65,15 +66,15 @@ Partial Public Class frmAssesseeIndex
             lbl24Q2R.Text = ""
         End If
 
-        strTableName = "TDS138_Form24QChallan_" & cboFY.Text.Replace("-", "_") & "_Q3"
+        strTableName = "TDSForm138_SalaryTDSTransaction_" & cboFY.Text.Replace("-", "_")
         If CheckTableExist(strTableName) = True Then
-            If CheckTDSDataExist(strTableName, "") = True Then
-                If CheckTDSDataExist(strTableName, "Original") = True Then
+            If CheckTDSDataExist(strTableName, "", "Q3") = True Then
+                If CheckTDSDataExist(strTableName, "Original", "Q3") = True Then
                     lbl24Q3.Text = "ü"
                 Else
                     lbl24Q3.Text = ""
                 End If
-                If CheckTDSDataExist(strTableName, "Revised") = True Then
+                If CheckTDSDataExist(strTableName, "Revised", "Q3") = True Then
                     lbl24Q3R.Text = "ü"
                 Else
                     lbl24Q3R.Text = ""
@@ -87,15 +88,15 @@ Partial Public Class frmAssesseeIndex
             lbl24Q3R.Text = ""
         End If
 
-        strTableName = "TDS138_Form24QChallan_" & cboFY.Text.Replace("-", "_") & "_Q4"
+        strTableName = "TDSForm138_SalaryTDSTransaction_" & cboFY.Text.Replace("-", "_")
         If CheckTableExist(strTableName) = True Then
-            If CheckTDSDataExist(strTableName, "") = True Then
-                If CheckTDSDataExist(strTableName, "Original") = True Then
+            If CheckTDSDataExist(strTableName, "", "Q4") = True Then
+                If CheckTDSDataExist(strTableName, "Original", "Q4") = True Then
                     lbl24Q4.Text = "ü"
                 Else
                     lbl24Q4.Text = ""
                 End If
-                If CheckTDSDataExist(strTableName, "Revised") = True Then
+                If CheckTDSDataExist(strTableName, "Revised", "Q4") = True Then
                     lbl24Q4R.Text = "ü"
                 Else
                     lbl24Q4R.Text = ""
@@ -111,16 +112,16 @@ Partial Public Class frmAssesseeIndex
 
         'TDS 26Q Statusloop
 
-        strTableName = "TDS140_Form26QChallan_" & cboFY.Text.Replace("-", "_") & "_Q1"
-        ' Form 26Q uses the same three-step test on its TDS140 tables for each quarter.
+        strTableName = "TDSForm140_NonSalaryTDSTransaction_" & cboFY.Text.Replace("-", "_")
+        ' Form 26Q uses the same three-step test on its Form 140 table for each quarter.
         If CheckTableExist(strTableName) = True Then
-            If CheckTDSDataExist(strTableName, "") = True Then
-                If CheckTDSDataExist(strTableName, "Original") = True Then
+            If CheckTDSDataExist(strTableName, "", "Q1") = True Then
+                If CheckTDSDataExist(strTableName, "Original", "Q1") = True Then
                     lbl26Q1.Text = "ü"
                 Else
                     lbl26Q1.Text = ""
                 End If
-                If CheckTDSDataExist(strTableName, "Revised") = True Then
+                If CheckTDSDataExist(strTableName, "Revised", "Q1") = True Then
                     lbl26Q1R.Text = "ü"
                 Else
                     lbl26Q1R.Text = ""
@@ -134,15 +135,15 @@ Partial Public Class frmAssesseeIndex
             lbl26Q1R.Text = ""
         End If
 
-        strTableName = "TDS140_Form26QChallan_" & cboFY.Text.Replace("-", "_") & "_Q2"
+        strTableName = "TDSForm140_NonSalaryTDSTransaction_" & cboFY.Text.Replace("-", "_")
         If CheckTableExist(strTableName) = True Then
-            If CheckTDSDataExist(strTableName, "") = True Then
-                If CheckTDSDataExist(strTableName, "Original") = True Then
+            If CheckTDSDataExist(strTableName, "", "Q2") = True Then
+                If CheckTDSDataExist(strTableName, "Original", "Q2") = True Then
                     lbl26Q2.Text = "ü"
                 Else
                     lbl26Q2.Text = ""
                 End If
-                If CheckTDSDataExist(strTableName, "Revised") = True Then
+                If CheckTDSDataExist(strTableName, "Revised", "Q2") = True Then
                     lbl26Q2R.Text = "ü"
                 Else
                     lbl26Q2R.Text = ""
@@ -156,15 +157,15 @@ Partial Public Class frmAssesseeIndex
             lbl26Q2R.Text = ""
         End If
 
-        strTableName = "TDS140_Form26QChallan_" & cboFY.Text.Replace("-", "_") & "_Q3"
+        strTableName = "TDSForm140_NonSalaryTDSTransaction_" & cboFY.Text.Replace("-", "_")
         If CheckTableExist(strTableName) = True Then
-            If CheckTDSDataExist(strTableName, "") = True Then
-                If CheckTDSDataExist(strTableName, "Original") = True Then
+            If CheckTDSDataExist(strTableName, "", "Q3") = True Then
+                If CheckTDSDataExist(strTableName, "Original", "Q3") = True Then
                     lbl26Q3.Text = "ü"
                 Else
                     lbl26Q3.Text = ""
                 End If
-                If CheckTDSDataExist(strTableName, "Revised") = True Then
+                If CheckTDSDataExist(strTableName, "Revised", "Q3") = True Then
                     lbl26Q3R.Text = "ü"
                 Else
                     lbl26Q3R.Text = ""
@@ -178,15 +179,15 @@ Partial Public Class frmAssesseeIndex
             lbl26Q3R.Text = ""
         End If
 
-        strTableName = "TDS140_Form26QChallan_" & cboFY.Text.Replace("-", "_") & "_Q4"
+        strTableName = "TDSForm140_NonSalaryTDSTransaction_" & cboFY.Text.Replace("-", "_")
         If CheckTableExist(strTableName) = True Then
-            If CheckTDSDataExist(strTableName, "") = True Then
-                If CheckTDSDataExist(strTableName, "Original") = True Then
+            If CheckTDSDataExist(strTableName, "", "Q4") = True Then
+                If CheckTDSDataExist(strTableName, "Original", "Q4") = True Then
                     lbl26Q4.Text = "ü"
                 Else
                     lbl26Q4.Text = ""
                 End If
-                If CheckTDSDataExist(strTableName, "Revised") = True Then
+                If CheckTDSDataExist(strTableName, "Revised", "Q4") = True Then
                     lbl26Q4R.Text = "ü"
                 Else
                     lbl26Q4R.Text = ""
@@ -202,16 +203,16 @@ Partial Public Class frmAssesseeIndex
 
         'TCS 27(Q) Statusloop    
 
-        strTableName = "TDS_Form144_27QChallan_" & cboFY.Text.Replace("-", "_") & "_Q1"
+        strTableName = "TDSForm144_NonResidentTDSTransaction_" & cboFY.Text.Replace("-", "_")
         ' Form 27Q uses the same test on the TDS_Form144 tables.
         If CheckTableExist(strTableName) = True Then
-            If CheckTDSDataExist(strTableName, "") = True Then
-                If CheckTDSDataExist(strTableName, "Original") = True Then
+            If CheckTDSDataExist(strTableName, "", "Q1") = True Then
+                If CheckTDSDataExist(strTableName, "Original", "Q1") = True Then
                     lbl27Q1.Text = "ü"
                 Else
                     lbl27Q1.Text = ""
                 End If
-                If CheckTDSDataExist(strTableName, "Revised") = True Then
+                If CheckTDSDataExist(strTableName, "Revised", "Q1") = True Then
                     lbl27Q1R.Text = "ü"
                 Else
                     lbl27Q1R.Text = ""
@@ -225,15 +226,15 @@ Partial Public Class frmAssesseeIndex
             lbl27Q1R.Text = ""
         End If
 
-        strTableName = "TDS_Form144_27QChallan_" & cboFY.Text.Replace("-", "_") & "_Q2"
+        strTableName = "TDSForm144_NonResidentTDSTransaction_" & cboFY.Text.Replace("-", "_")
         If CheckTableExist(strTableName) = True Then
-            If CheckTDSDataExist(strTableName, "") = True Then
-                If CheckTDSDataExist(strTableName, "Original") = True Then
+            If CheckTDSDataExist(strTableName, "", "Q2") = True Then
+                If CheckTDSDataExist(strTableName, "Original", "Q2") = True Then
                     lbl27Q2.Text = "ü"
                 Else
                     lbl27Q2.Text = ""
                 End If
-                If CheckTDSDataExist(strTableName, "Revised") = True Then
+                If CheckTDSDataExist(strTableName, "Revised", "Q2") = True Then
                     lbl27Q2R.Text = "ü"
                 Else
                     lbl27Q2R.Text = ""
@@ -247,15 +248,15 @@ Partial Public Class frmAssesseeIndex
             lbl27Q2R.Text = ""
         End If
 
-        strTableName = "TDS_Form144_27QChallan_" & cboFY.Text.Replace("-", "_") & "_Q3"
+        strTableName = "TDSForm144_NonResidentTDSTransaction_" & cboFY.Text.Replace("-", "_")
         If CheckTableExist(strTableName) = True Then
-            If CheckTDSDataExist(strTableName, "") = True Then
-                If CheckTDSDataExist(strTableName, "Original") = True Then
+            If CheckTDSDataExist(strTableName, "", "Q3") = True Then
+                If CheckTDSDataExist(strTableName, "Original", "Q3") = True Then
                     lbl27Q3.Text = "ü"
                 Else
                     lbl27Q3.Text = ""
                 End If
-                If CheckTDSDataExist(strTableName, "Revised") = True Then
+                If CheckTDSDataExist(strTableName, "Revised", "Q3") = True Then
                     lbl27Q3R.Text = "ü"
                 Else
                     lbl27Q3R.Text = ""
@@ -269,15 +270,15 @@ Partial Public Class frmAssesseeIndex
             lbl27Q3R.Text = ""
         End If
 
-        strTableName = "TDS_Form144_27QChallan_" & cboFY.Text.Replace("-", "_") & "_Q4"
+        strTableName = "TDSForm144_NonResidentTDSTransaction_" & cboFY.Text.Replace("-", "_")
         If CheckTableExist(strTableName) = True Then
-            If CheckTDSDataExist(strTableName, "") = True Then
-                If CheckTDSDataExist(strTableName, "Original") = True Then
+            If CheckTDSDataExist(strTableName, "", "Q4") = True Then
+                If CheckTDSDataExist(strTableName, "Original", "Q4") = True Then
                     lbl27Q4.Text = "ü"
                 Else
                     lbl27Q4.Text = ""
                 End If
-                If CheckTDSDataExist(strTableName, "Revised") = True Then
+                If CheckTDSDataExist(strTableName, "Revised", "Q4") = True Then
                     lbl27Q4R.Text = "ü"
                 Else
                     lbl27Q4R.Text = ""
@@ -293,17 +294,17 @@ Partial Public Class frmAssesseeIndex
 
         'TCS 27(EQ) Statusloop    
 
-        strTableName = "TDS_Form143_27EQChallan_" & cboFY.Text.Replace("-", "_") & "_Q1"
+        strTableName = "TDSForm143_NonSalaryTCSTransaction_" & cboFY.Text.Replace("-", "_")
         ' Form 27EQ uses the same test on the TDS_Form143 tables. These are the marks whose click
         ' handlers open the form.
         If CheckTableExist(strTableName) = True Then
-            If CheckTDSDataExist(strTableName, "") = True Then
-                If CheckTDSDataExist(strTableName, "Original") = True Then
+            If CheckTDSDataExist(strTableName, "", "Q1") = True Then
+                If CheckTDSDataExist(strTableName, "Original", "Q1") = True Then
                     lbl27EQ1.Text = "ü"
                 Else
                     lbl27EQ1.Text = ""
                 End If
-                If CheckTDSDataExist(strTableName, "Revised") = True Then
+                If CheckTDSDataExist(strTableName, "Revised", "Q1") = True Then
                     lbl27EQ1R.Text = "ü"
                 Else
                     lbl27EQ1R.Text = ""
@@ -317,15 +318,15 @@ Partial Public Class frmAssesseeIndex
             lbl27EQ1R.Text = ""
         End If
 
-        strTableName = "TDS_Form143_27EQChallan_" & cboFY.Text.Replace("-", "_") & "_Q2"
+        strTableName = "TDSForm143_NonSalaryTCSTransaction_" & cboFY.Text.Replace("-", "_")
         If CheckTableExist(strTableName) = True Then
-            If CheckTDSDataExist(strTableName, "") = True Then
-                If CheckTDSDataExist(strTableName, "Original") = True Then
+            If CheckTDSDataExist(strTableName, "", "Q2") = True Then
+                If CheckTDSDataExist(strTableName, "Original", "Q2") = True Then
                     lbl27EQ2.Text = "ü"
                 Else
                     lbl27EQ2.Text = ""
                 End If
-                If CheckTDSDataExist(strTableName, "Revised") = True Then
+                If CheckTDSDataExist(strTableName, "Revised", "Q2") = True Then
                     lbl27EQ2R.Text = "ü"
                 Else
                     lbl27EQ2R.Text = ""
@@ -339,15 +340,15 @@ Partial Public Class frmAssesseeIndex
             lbl27EQ2R.Text = ""
         End If
 
-        strTableName = "TDS_Form143_27EQChallan_" & cboFY.Text.Replace("-", "_") & "_Q3"
+        strTableName = "TDSForm143_NonSalaryTCSTransaction_" & cboFY.Text.Replace("-", "_")
         If CheckTableExist(strTableName) = True Then
-            If CheckTDSDataExist(strTableName, "") = True Then
-                If CheckTDSDataExist(strTableName, "Original") = True Then
+            If CheckTDSDataExist(strTableName, "", "Q3") = True Then
+                If CheckTDSDataExist(strTableName, "Original", "Q3") = True Then
                     lbl27EQ3.Text = "ü"
                 Else
                     lbl27EQ3.Text = ""
                 End If
-                If CheckTDSDataExist(strTableName, "Revised") = True Then
+                If CheckTDSDataExist(strTableName, "Revised", "Q3") = True Then
                     lbl27EQ3R.Text = "ü"
                 Else
                     lbl27EQ3R.Text = ""
@@ -361,15 +362,15 @@ Partial Public Class frmAssesseeIndex
             lbl27EQ3R.Text = ""
         End If
 
-        strTableName = "TDS_Form143_27EQChallan_" & cboFY.Text.Replace("-", "_") & "_Q4"
+        strTableName = "TDSForm143_NonSalaryTCSTransaction_" & cboFY.Text.Replace("-", "_")
         If CheckTableExist(strTableName) = True Then
-            If CheckTDSDataExist(strTableName, "") = True Then
-                If CheckTDSDataExist(strTableName, "Original") = True Then
+            If CheckTDSDataExist(strTableName, "", "Q4") = True Then
+                If CheckTDSDataExist(strTableName, "Original", "Q4") = True Then
                     lbl27EQ4.Text = "ü"
                 Else
                     lbl27EQ4.Text = ""
                 End If
-                If CheckTDSDataExist(strTableName, "Revised") = True Then
+                If CheckTDSDataExist(strTableName, "Revised", "Q4") = True Then
                     lbl27EQ4R.Text = "ü"
                 Else
                     lbl27EQ4R.Text = ""
@@ -530,7 +531,7 @@ Partial Public Class frmAssesseeIndex
     ''' limited to one return type. With no client selected it returns False, so every quarterly
     ''' mark is cleared.
     ''' </summary>
-    Private Function CheckTDSDataExist(ByVal strTableName As String, ByVal strReturnType As String) As Boolean
+    Private Function CheckTDSDataExist(ByVal strTableName As String, ByVal strReturnType As String, ByVal strQuarter As String) As Boolean
         If lstList.SelectedItems.Count = 0 Then
             Return False
         End If
@@ -540,11 +541,11 @@ Partial Public Class frmAssesseeIndex
         ' Val reads only leading digits, so text that is not numeric becomes 0.
         lstItem = lstList.SelectedItems(0)
         If strReturnType = "" Then
-            strSQL = "Select ID From " & strTableName & " Where AssesseeNo=" & Val(lstItem.SubItems(2).Text.ToString()) & "  Order By ID"
+            strSQL = "Select ID From " & strTableName & " Where AssesseeNo=" & Val(lstItem.SubItems(2).Text.ToString()) & " And Quarter='" & strQuarter & "'  Order By ID"
         Else
             ' Quotes in the return type are doubled so the value stays a single SQL string
             ' literal.
-            strSQL = "Select ID From " & strTableName & " Where AssesseeNo=" & Val(lstItem.SubItems(2).Text.ToString()) & " And ReturnType='" & strReturnType.Replace("'", "''") & "' Order By ID"
+            strSQL = "Select ID From " & strTableName & " Where AssesseeNo=" & Val(lstItem.SubItems(2).Text.ToString()) & " And Quarter='" & strQuarter & "' And ReturnType='" & strReturnType.Replace("'", "''") & "' Order By ID"
         End If
         ' The query returns the first matching ID. Nothing and an empty string are both treated as
         ' no matching row.

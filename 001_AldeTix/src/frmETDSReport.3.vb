@@ -4,7 +4,7 @@ Partial Public Class frmETDSReport
     ''' <summary>
     ''' Rebuilds the deductee summary for the assessee in lblAssesseeNo and the year in
     ''' frmAssesseeIndex.cboFY. It clears TDS_TDSSummary for that assessee and refills it from up to
-    ''' sixteen quarterly tables (forms 138, 140, 144 and 143, Q1 to Q4). It then lists the result
+    ''' the year tables of forms 138, 140, 144 and 143, a quarter at a time (Q1 to Q4). It then lists the result
     ''' in sprReport with a grey total row after each PAN.
     ''' </summary>
     Private Sub NormalTDSSummaryReport()
@@ -44,10 +44,10 @@ Partial Public Class frmETDSReport
 
         If sprStatus_Sheet1.Cells(1, 2).Value = True Then strTDSReturnType = "Revised" Else If sprStatus_Sheet1.Cells(0, 2).Value = True Then strTDSReturnType = "Original"
         ' The table name is built from the financial year with hyphens turned into underscores. A
-        ' year text of "2024-25" gives TDS138_Form24QTDS_2024_25_Q1.
-        strQ1TableName = "TDS138_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
+        ' year text of "2024-25" gives TDSForm138_SalaryTDSTransaction_2024_25; each query takes its quarter's rows.
+        strQ1TableName = "TDSForm138_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         ' VB And does not short-circuit, so CheckTableExist runs even when no return is ticked. A
-        ' quarter whose table is missing is skipped instead of letting the insert fail. A failed
+        ' form whose table is missing is skipped instead of letting the insert fail. A failed
         ' insert would send control to L1 and abandon the remaining quarters and the grid.
         If strTDSReturnType <> "" And CheckTableExist(strQ1TableName) = True Then
             ' The two branches differ only in ISNULL versus IFNULL, so any change to one query
@@ -60,18 +60,18 @@ Partial Public Class frmETDSReport
                 ' order of the insert list; the SCode alias and the Order By have no effect on
                 ' what is stored.
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, PAN, EmployeeName,'Q1',ReturnType,SectionCode as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '138' From " & strQ1TableName & _
-                " Where AssesseeNo = " & lblAssesseeNo.Text & _
+                " Select AssesseeNo, PAN, EmployeeName,'Q1',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '138' From " & strQ1TableName & _
+                " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1'" & _
                 " And ReturnType='" & strTDSReturnType & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " & _
-                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode"
+                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection"
 
 
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                   " Select AssesseeNo, PAN, EmployeeName,'Q1',ReturnType,SectionCode as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '138' From " & strQ1TableName & _
-                   " Where AssesseeNo = " & lblAssesseeNo.Text & _
+                   " Select AssesseeNo, PAN, EmployeeName,'Q1',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '138' From " & strQ1TableName & _
+                   " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1'" & _
                    " And ReturnType='" & strTDSReturnType & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
-                   " Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode"
+                   " Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection"
 
             End If
 
@@ -82,25 +82,25 @@ Partial Public Class frmETDSReport
 
         strTDSReturnType = ""
         ' strQ1TableName is reused for every form and quarter; here it names the Q2 table.
-        strQ1TableName = "TDS138_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
+        strQ1TableName = "TDSForm138_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         ' Uses the same status rows as Q1, with column 3 for Q2.
         If sprStatus_Sheet1.Cells(1, 3).Value = True Then strTDSReturnType = "Revised" Else If sprStatus_Sheet1.Cells(0, 3).Value = True Then strTDSReturnType = "Original"
         If strTDSReturnType <> "" And CheckTableExist(strQ1TableName) = True Then
             If blnIsMySql = False Then
 
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-               " Select AssesseeNo, PAN, EmployeeName,'Q2',ReturnType,SectionCode as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted , '138' From " & strQ1TableName & _
-               " Where AssesseeNo = " & lblAssesseeNo.Text & _
+               " Select AssesseeNo, PAN, EmployeeName,'Q2',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted , '138' From " & strQ1TableName & _
+               " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2'" & _
                " And ReturnType='" & strTDSReturnType & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " & _
-               " Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode"
+               " Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection"
                 RunSql(strSql)
 
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-               " Select AssesseeNo, PAN, EmployeeName,'Q2',ReturnType,SectionCode as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted , '138' From " & strQ1TableName & _
-               " Where AssesseeNo = " & lblAssesseeNo.Text & _
+               " Select AssesseeNo, PAN, EmployeeName,'Q2',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted , '138' From " & strQ1TableName & _
+               " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2'" & _
                " And ReturnType='" & strTDSReturnType & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
-               " Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode"
+               " Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection"
                 RunSql(strSql)
 
             End If
@@ -109,24 +109,24 @@ Partial Public Class frmETDSReport
         'Q3
 
         strTDSReturnType = ""
-        strQ1TableName = "TDS138_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
+        strQ1TableName = "TDSForm138_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(1, 4).Value = True Then strTDSReturnType = "Revised" Else If sprStatus_Sheet1.Cells(0, 4).Value = True Then strTDSReturnType = "Original"
         If strTDSReturnType <> "" And CheckTableExist(strQ1TableName) = True Then
             If blnIsMySql = False Then
 
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-               " Select AssesseeNo, PAN, EmployeeName,'Q3',ReturnType,SectionCode as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '138' From " & strQ1TableName & _
-               " Where AssesseeNo = " & lblAssesseeNo.Text & _
+               " Select AssesseeNo, PAN, EmployeeName,'Q3',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '138' From " & strQ1TableName & _
+               " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3'" & _
                " And ReturnType='" & strTDSReturnType & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " & _
-               " Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode"
+               " Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection"
                 RunSql(strSql)
 
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-               " Select AssesseeNo, PAN, EmployeeName,'Q3',ReturnType,SectionCode as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '138' From " & strQ1TableName & _
-               " Where AssesseeNo = " & lblAssesseeNo.Text & _
+               " Select AssesseeNo, PAN, EmployeeName,'Q3',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '138' From " & strQ1TableName & _
+               " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3'" & _
                " And ReturnType='" & strTDSReturnType & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
-               " Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode"
+               " Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection"
                 RunSql(strSql)
 
             End If
@@ -135,24 +135,24 @@ Partial Public Class frmETDSReport
         'Q4
 
         strTDSReturnType = ""
-        strQ1TableName = "TDS138_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
+        strQ1TableName = "TDSForm138_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(1, 5).Value = True Then strTDSReturnType = "Revised" Else If sprStatus_Sheet1.Cells(0, 5).Value = True Then strTDSReturnType = "Original"
         If strTDSReturnType <> "" And CheckTableExist(strQ1TableName) = True Then
             If blnIsMySql = False Then
 
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-               " Select AssesseeNo, PAN, EmployeeName,'Q4',ReturnType,SectionCode as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '138' From " & strQ1TableName & _
-               " Where AssesseeNo = " & lblAssesseeNo.Text & _
+               " Select AssesseeNo, PAN, EmployeeName,'Q4',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '138' From " & strQ1TableName & _
+               " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4'" & _
                " And ReturnType='" & strTDSReturnType & "' And isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " & _
-               " Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode"
+               " Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection"
                 RunSql(strSql)
 
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-               " Select AssesseeNo, PAN, EmployeeName,'Q4',ReturnType,SectionCode as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '138' From " & strQ1TableName & _
-               " Where AssesseeNo = " & lblAssesseeNo.Text & _
+               " Select AssesseeNo, PAN, EmployeeName,'Q4',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '138' From " & strQ1TableName & _
+               " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4'" & _
                " And ReturnType='" & strTDSReturnType & "' And ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
-               " Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode"
+               " Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection"
                 RunSql(strSql)
 
             End If
@@ -163,26 +163,25 @@ Partial Public Class frmETDSReport
         'Q1 Form 140 TDS 
 
         strTDSReturnType = ""
-        ' Form 140 and 144 tables spell their columns DudecteePAN and DudecteeName, and the
-        ' queries must use those names as they stand.
-        strQ1TableName = "TDS_Form140_26QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
+        ' Form 140 and 144 rows keep the code in TDSSection and the tax in TotalTDS.
+        strQ1TableName = "TDSForm140_NonSalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         ' Rows 2 and 3 of the status grid belong to form 140.
         If sprStatus_Sheet1.Cells(3, 2).Value = True Then strTDSReturnType = "Revised" Else If sprStatus_Sheet1.Cells(2, 2).Value = True Then strTDSReturnType = "Original"
         If strTDSReturnType <> "" And CheckTableExist(strQ1TableName) = True Then
             If blnIsMySql = False Then
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q1',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '140' From " & strQ1TableName & _
-                " Where AssesseeNo = " & lblAssesseeNo.Text & _
-                " And ReturnType='" & strTDSReturnType & "' And Isnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " & _
-                " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                " Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '140' From " & strQ1TableName & _
+                " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1'" & _
+                " And ReturnType='" & strTDSReturnType & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " & _
+                " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
 
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                   " Select AssesseeNo, DudecteePAN, DudecteeName,'Q1',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '140' From " & strQ1TableName & _
-                   " Where AssesseeNo = " & lblAssesseeNo.Text & _
-                   " And ReturnType='" & strTDSReturnType & "' And Ifnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
-                   " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                   " Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '140' From " & strQ1TableName & _
+                   " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1'" & _
+                   " And ReturnType='" & strTDSReturnType & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
+                   " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
 
             End If
@@ -191,24 +190,24 @@ Partial Public Class frmETDSReport
         'Q2
 
         strTDSReturnType = ""
-        strQ1TableName = "TDS_Form140_26QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
+        strQ1TableName = "TDSForm140_NonSalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(3, 3).Value = True Then strTDSReturnType = "Revised" Else If sprStatus_Sheet1.Cells(2, 3).Value = True Then strTDSReturnType = "Original"
         If strTDSReturnType <> "" And CheckTableExist(strQ1TableName) = True Then
             If blnIsMySql = False Then
 
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-               " Select AssesseeNo, DudecteePAN, DudecteeName,'Q2',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '140' From " & strQ1TableName & _
-               " Where AssesseeNo = " & lblAssesseeNo.Text & _
-               " And ReturnType='" & strTDSReturnType & "' And Isnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  " & _
-               " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+               " Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '140' From " & strQ1TableName & _
+               " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2'" & _
+               " And ReturnType='" & strTDSReturnType & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  " & _
+               " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
 
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-               " Select AssesseeNo, DudecteePAN, DudecteeName,'Q2',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '140' From " & strQ1TableName & _
-                " Where AssesseeNo = " & lblAssesseeNo.Text & _
-                " And ReturnType='" & strTDSReturnType & "' And IFNULL(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And IFNULL(UpdationMode,'') Not IN ('Delete')  " & _
-                " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+               " Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '140' From " & strQ1TableName & _
+                " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2'" & _
+                " And ReturnType='" & strTDSReturnType & "' And IFNULL(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And IFNULL(UpdationMode,'') Not IN ('Delete')  " & _
+                " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
 
             End If
@@ -217,23 +216,23 @@ Partial Public Class frmETDSReport
         'Q3
 
         strTDSReturnType = ""
-        strQ1TableName = "TDS_Form140_26QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
+        strQ1TableName = "TDSForm140_NonSalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(3, 4).Value = True Then strTDSReturnType = "Revised" Else If sprStatus_Sheet1.Cells(2, 4).Value = True Then strTDSReturnType = "Original"
         If strTDSReturnType <> "" And CheckTableExist(strQ1TableName) = True Then
             If blnIsMySql = False Then
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-               " Select AssesseeNo, DudecteePAN, DudecteeName,'Q3',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '140' From " & strQ1TableName & _
-               " Where AssesseeNo = " & lblAssesseeNo.Text & _
-               " And ReturnType='" & strTDSReturnType & "' And Isnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  " & _
-               " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+               " Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '140' From " & strQ1TableName & _
+               " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3'" & _
+               " And ReturnType='" & strTDSReturnType & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  " & _
+               " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
 
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-               " Select AssesseeNo, DudecteePAN, DudecteeName,'Q3',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '140' From " & strQ1TableName & _
-               " Where AssesseeNo = " & lblAssesseeNo.Text & _
-               " And ReturnType='" & strTDSReturnType & "' And Ifnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  " & _
-               " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+               " Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '140' From " & strQ1TableName & _
+               " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3'" & _
+               " And ReturnType='" & strTDSReturnType & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  " & _
+               " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
 
             End If
@@ -242,23 +241,23 @@ Partial Public Class frmETDSReport
         'Q4
 
         strTDSReturnType = ""
-        strQ1TableName = "TDS_Form140_26QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
+        strQ1TableName = "TDSForm140_NonSalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(3, 5).Value = True Then strTDSReturnType = "Revised" Else If sprStatus_Sheet1.Cells(2, 5).Value = True Then strTDSReturnType = "Original"
         If strTDSReturnType <> "" And CheckTableExist(strQ1TableName) = True Then
 
             If blnIsMySql = False Then
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-               " Select AssesseeNo, DudecteePAN, DudecteeName,'Q4',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '140' From " & strQ1TableName & _
-               " Where AssesseeNo = " & lblAssesseeNo.Text & _
-               " And ReturnType='" & strTDSReturnType & "' And Isnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  " & _
-               " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+               " Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '140' From " & strQ1TableName & _
+               " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4'" & _
+               " And ReturnType='" & strTDSReturnType & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  " & _
+               " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q4',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '140' From " & strQ1TableName & _
-                " Where AssesseeNo = " & lblAssesseeNo.Text & _
-                " And ReturnType='" & strTDSReturnType & "' And Ifnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  " & _
-                " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                " Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '140' From " & strQ1TableName & _
+                " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4'" & _
+                " And ReturnType='" & strTDSReturnType & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  " & _
+                " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             End If
         End If
@@ -268,23 +267,23 @@ Partial Public Class frmETDSReport
         'Q1 Form 144 TDS 
 
         strTDSReturnType = ""
-        strQ1TableName = "TDS_Form144_27QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
+        strQ1TableName = "TDSForm144_NonResidentTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         ' Rows 4 and 5 of the status grid belong to form 144.
         If sprStatus_Sheet1.Cells(5, 2).Value = True Then strTDSReturnType = "Revised" Else If sprStatus_Sheet1.Cells(4, 2).Value = True Then strTDSReturnType = "Original"
         If strTDSReturnType <> "" And CheckTableExist(strQ1TableName) = True Then
             If blnIsMySql = False Then
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-               " Select AssesseeNo, DudecteePAN, DudecteeName,'Q1',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '144' From " & strQ1TableName & _
-               " Where AssesseeNo = " & lblAssesseeNo.Text & _
-               " And ReturnType='" & strTDSReturnType & "' And Isnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  " & _
-               " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+               " Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '144' From " & strQ1TableName & _
+               " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1'" & _
+               " And ReturnType='" & strTDSReturnType & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  " & _
+               " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-               " Select AssesseeNo, DudecteePAN, DudecteeName,'Q1',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '144' From " & strQ1TableName & _
-               " Where AssesseeNo = " & lblAssesseeNo.Text & _
-               " And ReturnType='" & strTDSReturnType & "' And Ifnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  " & _
-               " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+               " Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '144' From " & strQ1TableName & _
+               " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1'" & _
+               " And ReturnType='" & strTDSReturnType & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  " & _
+               " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             End If
         End If
@@ -292,22 +291,22 @@ Partial Public Class frmETDSReport
         'Q2
 
         strTDSReturnType = ""
-        strQ1TableName = "TDS_Form144_27QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
+        strQ1TableName = "TDSForm144_NonResidentTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(5, 3).Value = True Then strTDSReturnType = "Revised" Else If sprStatus_Sheet1.Cells(4, 3).Value = True Then strTDSReturnType = "Original"
         If strTDSReturnType <> "" And CheckTableExist(strQ1TableName) = True Then
             If blnIsMySql = False Then
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-              " Select AssesseeNo, DudecteePAN, DudecteeName,'Q2',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '144' From " & strQ1TableName & _
-              " Where AssesseeNo = " & lblAssesseeNo.Text & _
-              " And ReturnType='" & strTDSReturnType & "' And Isnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  " & _
-              " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+              " Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '144' From " & strQ1TableName & _
+              " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2'" & _
+              " And ReturnType='" & strTDSReturnType & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  " & _
+              " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                 " Select AssesseeNo, DudecteePAN, DudecteeName,'Q2',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '144' From " & strQ1TableName & _
-                 " Where AssesseeNo = " & lblAssesseeNo.Text & _
-                 " And ReturnType='" & strTDSReturnType & "' And Ifnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  " & _
-                 " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                 " Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '144' From " & strQ1TableName & _
+                 " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2'" & _
+                 " And ReturnType='" & strTDSReturnType & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  " & _
+                 " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             End If
         End If
@@ -315,22 +314,22 @@ Partial Public Class frmETDSReport
         'Q3
 
         strTDSReturnType = ""
-        strQ1TableName = "TDS_Form144_27QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
+        strQ1TableName = "TDSForm144_NonResidentTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(5, 4).Value = True Then strTDSReturnType = "Revised" Else If sprStatus_Sheet1.Cells(4, 4).Value = True Then strTDSReturnType = "Original"
         If strTDSReturnType <> "" And CheckTableExist(strQ1TableName) = True Then
             If blnIsMySql = False Then
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-              " Select AssesseeNo, DudecteePAN, DudecteeName,'Q3',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '144' From " & strQ1TableName & _
-              " Where AssesseeNo = " & lblAssesseeNo.Text & _
-              " And ReturnType='" & strTDSReturnType & "' And Isnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And isnull(UpdationMode,'') Not IN ('Delete')  " & _
-              " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+              " Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '144' From " & strQ1TableName & _
+              " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3'" & _
+              " And ReturnType='" & strTDSReturnType & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And isnull(UpdationMode,'') Not IN ('Delete')  " & _
+              " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                  " Select AssesseeNo, DudecteePAN, DudecteeName,'Q3',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '144' From " & strQ1TableName & _
-                  " Where AssesseeNo = " & lblAssesseeNo.Text & _
-                  " And ReturnType='" & strTDSReturnType & "' And Ifnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And ifnull(UpdationMode,'') Not IN ('Delete')  " & _
-                  " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                  " Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '144' From " & strQ1TableName & _
+                  " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3'" & _
+                  " And ReturnType='" & strTDSReturnType & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And ifnull(UpdationMode,'') Not IN ('Delete')  " & _
+                  " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             End If
         End If
@@ -338,23 +337,23 @@ Partial Public Class frmETDSReport
         'Q4
 
         strTDSReturnType = ""
-        strQ1TableName = "TDS_Form144_27QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
+        strQ1TableName = "TDSForm144_NonResidentTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(5, 5).Value = True Then strTDSReturnType = "Revised" Else If sprStatus_Sheet1.Cells(4, 5).Value = True Then strTDSReturnType = "Original"
         If strTDSReturnType <> "" And CheckTableExist(strQ1TableName) = True Then
             If blnIsMySql = False Then
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-               " Select AssesseeNo, DudecteePAN, DudecteeName,'Q4',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '144' From " & strQ1TableName & _
-               " Where AssesseeNo = " & lblAssesseeNo.Text & _
-               " And ReturnType='" & strTDSReturnType & "' And Isnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  " & _
-               " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+               " Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '144' From " & strQ1TableName & _
+               " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4'" & _
+               " And ReturnType='" & strTDSReturnType & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  " & _
+               " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
 
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-               " Select AssesseeNo, DudecteePAN, DudecteeName,'Q4',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '144' From " & strQ1TableName & _
-               " Where AssesseeNo = " & lblAssesseeNo.Text & _
-               " And ReturnType='" & strTDSReturnType & "' And Ifnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  " & _
-               " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+               " Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '144' From " & strQ1TableName & _
+               " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4'" & _
+               " And ReturnType='" & strTDSReturnType & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  " & _
+               " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
 
             End If
@@ -366,28 +365,28 @@ Partial Public Class frmETDSReport
         'Q1 Form 143 TDS 
 
         strTDSReturnType = ""
-        ' Form 143 holds collections. PartyPAN, PartyName, CollectionCode and TotalTaxCollected
+        ' Form 143 holds collections. Its PAN, DeducteeName, TDSSection and TotalTDS
         ' are stored in the PAN, DeducteeName, SectionCode and TotalTDSDeducted columns, so
         ' collected tax shows in the same grid columns as deducted tax.
-        strQ1TableName = "TDS_Form143_27EQTCS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
+        strQ1TableName = "TDSForm143_NonSalaryTCSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         ' Rows 6 and 7 of the status grid belong to form 143.
         If sprStatus_Sheet1.Cells(7, 2).Value = True Then strTDSReturnType = "Revised" Else If sprStatus_Sheet1.Cells(6, 2).Value = True Then strTDSReturnType = "Original"
         If strTDSReturnType <> "" And CheckTableExist(strQ1TableName) = True Then
             If blnIsMySql = False Then
 
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, PartyPAN, PartyName,'Q1',ReturnType,CollectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '143' From " & strQ1TableName & _
-                " Where AssesseeNo = " & lblAssesseeNo.Text & _
-                " And  ReturnType='" & strTDSReturnType & "' And Isnull(PartyPAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  " & _
-                " Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode"
+                " Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '143' From " & strQ1TableName & _
+                " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1'" & _
+                " And  ReturnType='" & strTDSReturnType & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  " & _
+                " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
 
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, PartyPAN, PartyName,'Q1',ReturnType,CollectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '143' From " & strQ1TableName & _
-                " Where AssesseeNo = " & lblAssesseeNo.Text & _
-                " And  ReturnType='" & strTDSReturnType & "' And Ifnull(PartyPAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  " & _
-                " Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode"
+                " Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '143' From " & strQ1TableName & _
+                " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1'" & _
+                " And  ReturnType='" & strTDSReturnType & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  " & _
+                " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
 
             End If
@@ -396,24 +395,24 @@ Partial Public Class frmETDSReport
         'Q2
 
         strTDSReturnType = ""
-        strQ1TableName = "TDS_Form143_27EQTCS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
+        strQ1TableName = "TDSForm143_NonSalaryTCSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(7, 3).Value = True Then strTDSReturnType = "Revised" Else If sprStatus_Sheet1.Cells(6, 3).Value = True Then strTDSReturnType = "Original"
         If strTDSReturnType <> "" And CheckTableExist(strQ1TableName) = True Then
             If blnIsMySql = False Then
 
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, PartyPAN, PartyName,'Q2',ReturnType,CollectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '143' From " & strQ1TableName & _
-                 "  Where AssesseeNo = " & lblAssesseeNo.Text & _
-                 " And ReturnType='" & strTDSReturnType & "' And Isnull(PartyPAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  " & _
-                 " Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode"
+                " Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '143' From " & strQ1TableName & _
+                 "  Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2'" & _
+                 " And ReturnType='" & strTDSReturnType & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  " & _
+                 " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
 
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, PartyPAN, PartyName,'Q2',ReturnType,CollectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '143' From " & strQ1TableName & _
-                 "  Where AssesseeNo = " & lblAssesseeNo.Text & _
-                 " And ReturnType='" & strTDSReturnType & "' And Ifnull(PartyPAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  " & _
-                 " Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode"
+                " Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '143' From " & strQ1TableName & _
+                 "  Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2'" & _
+                 " And ReturnType='" & strTDSReturnType & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  " & _
+                 " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
 
             End If
@@ -422,23 +421,23 @@ Partial Public Class frmETDSReport
         'Q3
 
         strTDSReturnType = ""
-        strQ1TableName = "TDS_Form143_27EQTCS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
+        strQ1TableName = "TDSForm143_NonSalaryTCSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(7, 4).Value = True Then strTDSReturnType = "Revised" Else If sprStatus_Sheet1.Cells(6, 4).Value = True Then strTDSReturnType = "Original"
         If strTDSReturnType <> "" And CheckTableExist(strQ1TableName) = True Then
             If blnIsMySql = False Then
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                  " Select AssesseeNo, PartyPAN, PartyName,'Q3',ReturnType,CollectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '143' From " & strQ1TableName & _
-                  " Where AssesseeNo = " & lblAssesseeNo.Text & _
-                   " And ReturnType='" & strTDSReturnType & "' And Isnull(PartyPAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  " & _
-                   " Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode"
+                  " Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '143' From " & strQ1TableName & _
+                  " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3'" & _
+                   " And ReturnType='" & strTDSReturnType & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  " & _
+                   " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
 
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-              " Select AssesseeNo, PartyPAN, PartyName,'Q3',ReturnType,CollectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '143' From " & strQ1TableName & _
-              " Where AssesseeNo = " & lblAssesseeNo.Text & _
-               " And ReturnType='" & strTDSReturnType & "' And Ifnull(PartyPAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  " & _
-               " Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode"
+              " Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '143' From " & strQ1TableName & _
+              " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3'" & _
+               " And ReturnType='" & strTDSReturnType & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  " & _
+               " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             End If
         End If
@@ -446,22 +445,22 @@ Partial Public Class frmETDSReport
         'Q4
 
         strTDSReturnType = ""
-        strQ1TableName = "TDS_Form143_27EQTCS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
+        strQ1TableName = "TDSForm143_NonSalaryTCSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(7, 5).Value = True Then strTDSReturnType = "Revised" Else If sprStatus_Sheet1.Cells(6, 5).Value = True Then strTDSReturnType = "Original"
         If strTDSReturnType <> "" And CheckTableExist(strQ1TableName) = True Then
             If blnIsMySql = False Then
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-               " Select AssesseeNo, PartyPAN, PartyName,'Q4',ReturnType,CollectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '143' From " & strQ1TableName & _
-               " Where AssesseeNo = " & lblAssesseeNo.Text & _
-                " And ReturnType='" & strTDSReturnType & "' And Isnull(PartyPAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  " & _
-                " Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode"
+               " Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '143' From " & strQ1TableName & _
+               " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4'" & _
+                " And ReturnType='" & strTDSReturnType & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  " & _
+                " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-               " Select AssesseeNo, PartyPAN, PartyName,'Q4',ReturnType,CollectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '143' From " & strQ1TableName & _
-               " Where AssesseeNo = " & lblAssesseeNo.Text & _
-                " And ReturnType='" & strTDSReturnType & "' And Ifnull(PartyPAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  " & _
-                " Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode"
+               " Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '143' From " & strQ1TableName & _
+               " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4'" & _
+                " And ReturnType='" & strTDSReturnType & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  " & _
+                " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             End If
         End If

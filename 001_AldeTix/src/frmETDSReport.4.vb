@@ -50,11 +50,11 @@ Partial Public Class frmETDSReport
             strUpdateMode = "Original"
         End If
         ' The table name comes from the financial-year text with hyphens turned into underscores,
-        ' so "2024-25" gives TDS138_Form24QTDS_2024_25_Q1.
-        strTable = "TDS138_Form24QTDS_" & Trim(frmAssesseeIndex.cboFY.Text.Replace("-", "_")) & "_Q1"
+        ' so "2024-25" gives TDSForm138_SalaryTDSTransaction_2024_25; the query takes the quarter's rows.
+        strTable = "TDSForm138_SalaryTDSTransaction_" & Trim(frmAssesseeIndex.cboFY.Text.Replace("-", "_"))
 
         ' VB's And does not short-circuit, so CheckTableExist is called even when no return type
-        ' is selected. When the quarter's table does not exist, the quarter adds nothing.
+        ' is selected. When the form's table does not exist, the quarter adds nothing.
         If strUpdateMode <> "" And CheckTableExist(strTable) = True Then
             ' The two branches differ only in dialect: Isnull for SQL Server and Ifnull for MySQL.
             ' Any change to the filter or the columns has to be made in both.
@@ -65,15 +65,15 @@ Partial Public Class frmETDSReport
                 ' same-day payments: 10000 and 5000 paid to one PAN under one section on one date
                 ' become a single row of 15000. The literal '138' tags the source form.
                 Dim SummaryStr As String = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo) " & Chr(13) &
-                " Select AssesseeNo, PAN, EmployeeName,'Q1',ReturnType,SectionCode as SCode,DateOfPayment, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '138' " &
-                "From " & strTable & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strUpdateMode & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " &
-                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment  Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment"
+                " Select AssesseeNo, PAN, EmployeeName,'Q1',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '138' " &
+                "From " & strTable & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And ReturnType='" & strUpdateMode & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " &
+                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate  Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate"
                 Call RunSql(SummaryStr)
             Else
                 Dim SummaryStr As String = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo) " & Chr(13) &
-                " Select AssesseeNo, PAN, EmployeeName,'Q1',ReturnType,SectionCode as SCode,DateOfPayment, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '138' " &
-                "From " & strTable & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strUpdateMode & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete') " &
-                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment  Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment"
+                " Select AssesseeNo, PAN, EmployeeName,'Q1',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '138' " &
+                "From " & strTable & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And ReturnType='" & strUpdateMode & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete') " &
+                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate  Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate"
                 Call RunSql(SummaryStr)
             End If
         End If
@@ -81,7 +81,7 @@ Partial Public Class frmETDSReport
         ' The mode is reset for each quarter. Otherwise a quarter with no box ticked would inherit
         ' the previous quarter's return type.
         strUpdateMode = ""
-        strTable = "TDS138_Form24QTDS_" & Trim(frmAssesseeIndex.cboFY.Text.Replace("-", "_")) & "_Q2"
+        strTable = "TDSForm138_SalaryTDSTransaction_" & Trim(frmAssesseeIndex.cboFY.Text.Replace("-", "_"))
 
         If sprStatus_Sheet1.Cells(1, 3).Value = True Then
             strUpdateMode = "Revised"
@@ -92,22 +92,22 @@ Partial Public Class frmETDSReport
         If strUpdateMode <> "" And CheckTableExist(strTable) = True Then
             If blnIsMySql = False Then
                 Dim SummaryStr As String = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo) " & Chr(13) &
-                " Select AssesseeNo, PAN, EmployeeName,'Q2',ReturnType,SectionCode as SCode, DateOfPayment,Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted , '138' " &
-                "From " & strTable & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strUpdateMode & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " &
-                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment  Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment"
+                " Select AssesseeNo, PAN, EmployeeName,'Q2',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted , '138' " &
+                "From " & strTable & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & strUpdateMode & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " &
+                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate  Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate"
                 Call RunSql(SummaryStr)
             Else
                 Dim SummaryStr As String = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo) " & Chr(13) &
-                " Select AssesseeNo, PAN, EmployeeName,'Q2',ReturnType,SectionCode as SCode, DateOfPayment,Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted , '138' " &
-                "From " & strTable & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strUpdateMode & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete') " &
-                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment  Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment"
+                " Select AssesseeNo, PAN, EmployeeName,'Q2',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted , '138' " &
+                "From " & strTable & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & strUpdateMode & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete') " &
+                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate  Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate"
                 Call RunSql(SummaryStr)
             End If
 
         End If
 
         strUpdateMode = ""
-        strTable = "TDS138_Form24QTDS_" & Trim(frmAssesseeIndex.cboFY.Text.Replace("-", "_")) & "_Q3"
+        strTable = "TDSForm138_SalaryTDSTransaction_" & Trim(frmAssesseeIndex.cboFY.Text.Replace("-", "_"))
 
         If sprStatus_Sheet1.Cells(1, 4).Value = True Then
             strUpdateMode = "Revised"
@@ -118,22 +118,22 @@ Partial Public Class frmETDSReport
         If strUpdateMode <> "" And CheckTableExist(strTable) = True Then
             If blnIsMySql = False Then
                 Dim SummaryStr As String = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo) " & Chr(13) &
-                " Select AssesseeNo, PAN, EmployeeName,'Q3',ReturnType,SectionCode as SCode,DateOfPayment, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '138' " &
-                "From " & strTable & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strUpdateMode & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " &
-                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment  Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment"
+                " Select AssesseeNo, PAN, EmployeeName,'Q3',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '138' " &
+                "From " & strTable & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & strUpdateMode & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " &
+                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate  Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate"
                 Call RunSql(SummaryStr)
             Else
                 Dim SummaryStr As String = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo) " & Chr(13) &
-                " Select AssesseeNo, PAN, EmployeeName,'Q3',ReturnType,SectionCode as SCode,DateOfPayment, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '138' " &
-                "From " & strTable & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strUpdateMode & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete') " &
-                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment  Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment"
+                " Select AssesseeNo, PAN, EmployeeName,'Q3',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '138' " &
+                "From " & strTable & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & strUpdateMode & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete') " &
+                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate  Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate"
                 Call RunSql(SummaryStr)
             End If
 
         End If
 
         strUpdateMode = ""
-        strTable = "TDS138_Form24QTDS_" & Trim(frmAssesseeIndex.cboFY.Text.Replace("-", "_")) & "_Q4"
+        strTable = "TDSForm138_SalaryTDSTransaction_" & Trim(frmAssesseeIndex.cboFY.Text.Replace("-", "_"))
 
         If sprStatus_Sheet1.Cells(1, 5).Value = True Then
             strUpdateMode = "Revised"
@@ -144,15 +144,15 @@ Partial Public Class frmETDSReport
         If strUpdateMode <> "" And CheckTableExist(strTable) = True Then
             If blnIsMySql = False Then
                 Dim SummaryStr As String = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo) " & Chr(13) &
-                " Select AssesseeNo, PAN, EmployeeName,'Q4',ReturnType,SectionCode as SCode, DateOfPayment,Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '138' " &
-                "From " & strTable & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strUpdateMode & "' And isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " &
-                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment  Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment"
+                " Select AssesseeNo, PAN, EmployeeName,'Q4',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '138' " &
+                "From " & strTable & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & strUpdateMode & "' And isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " &
+                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate  Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate"
                 Call RunSql(SummaryStr)
             Else
                 Dim SummaryStr As String = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo) " & Chr(13) &
-                " Select AssesseeNo, PAN, EmployeeName,'Q4',ReturnType,SectionCode as SCode, DateOfPayment,Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '138' " &
-                "From " & strTable & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strUpdateMode & "' And ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete') " &
-                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment  Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment"
+                " Select AssesseeNo, PAN, EmployeeName,'Q4',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '138' " &
+                "From " & strTable & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & strUpdateMode & "' And ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete') " &
+                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate  Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate"
                 Call RunSql(SummaryStr)
             End If
         End If
@@ -160,7 +160,7 @@ Partial Public Class frmETDSReport
         'Form26Q Q1
         strUpdateMode = ""
         ' Form 26Q reads status rows 2 (Original) and 3 (Revised).
-        strTable = "TDS_Form140_26QTDS_" & Trim(frmAssesseeIndex.cboFY.Text.Replace("-", "_")) & "_Q1"
+        strTable = "TDSForm140_NonSalaryTDSTransaction_" & Trim(frmAssesseeIndex.cboFY.Text.Replace("-", "_"))
 
         If sprStatus_Sheet1.Cells(3, 2).Value = True Then
             strUpdateMode = "Revised"
@@ -170,26 +170,25 @@ Partial Public Class frmETDSReport
 
         If strUpdateMode <> "" And CheckTableExist(strTable) = True Then
             If blnIsMySql = False Then
-                ' Form 26Q uses its own column names: DudecteePAN, DudecteeName, DateOfCredit,
-                ' AmountOfPayment and TotalTaxDeducted. They feed the same summary columns, so
-                ' DateOfCredit lands in PaymentDate. The table name is quoted with [ ] here and
+                ' Form 26Q keeps the code in TDSSection and the tax in TotalTDS. They feed the same
+                ' summary columns. The table name is quoted with [ ] here and
                 ' with backticks in the MySQL branch.
                 Dim SummaryStr As String = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo) " & Chr(13) &
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q1',ReturnType,SectionCode as SCode,DateOfCredit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '140' " &
-                "From [" & strTable & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strUpdateMode & "' And Isnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " &
-                " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit  Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '140' " &
+                "From [" & strTable & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And ReturnType='" & strUpdateMode & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete') " &
+                " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate  Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call RunSql(SummaryStr)
             Else
                 Dim SummaryStr As String = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo) " & Chr(13) &
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q1',ReturnType,SectionCode as SCode,DateOfCredit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '140' " &
-                "From `" & strTable & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strUpdateMode & "' And Ifnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete') " &
-                " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit  Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '140' " &
+                "From `" & strTable & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And ReturnType='" & strUpdateMode & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete') " &
+                " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate  Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call RunSql(SummaryStr)
             End If
         End If
 
         strUpdateMode = ""
-        strTable = "TDS_Form140_26QTDS_" & Trim(frmAssesseeIndex.cboFY.Text.Replace("-", "_")) & "_Q2"
+        strTable = "TDSForm140_NonSalaryTDSTransaction_" & Trim(frmAssesseeIndex.cboFY.Text.Replace("-", "_"))
 
         If sprStatus_Sheet1.Cells(3, 3).Value = True Then
             strUpdateMode = "Revised"
@@ -200,21 +199,21 @@ Partial Public Class frmETDSReport
         If strUpdateMode <> "" And CheckTableExist(strTable) = True Then
             If blnIsMySql = False Then
                 Dim SummaryStr As String = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo) " & Chr(13) &
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q2',ReturnType,SectionCode as SCode,DateOfCredit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '140' " &
-                "From [" & strTable & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strUpdateMode & "' And Isnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  " &
-                " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit  Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '140' " &
+                "From [" & strTable & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & strUpdateMode & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  " &
+                " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate  Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call RunSql(SummaryStr)
             Else
                 Dim SummaryStr As String = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo) " & Chr(13) &
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q2',ReturnType,SectionCode as SCode,DateOfCredit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '140' " &
-                "From `" & strTable & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strUpdateMode & "' And Ifnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  " &
-                " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit  Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '140' " &
+                "From `" & strTable & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & strUpdateMode & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  " &
+                " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate  Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call RunSql(SummaryStr)
             End If
         End If
 
         strUpdateMode = ""
-        strTable = "TDS_Form140_26QTDS_" & Trim(frmAssesseeIndex.cboFY.Text.Replace("-", "_")) & "_Q3"
+        strTable = "TDSForm140_NonSalaryTDSTransaction_" & Trim(frmAssesseeIndex.cboFY.Text.Replace("-", "_"))
 
         If sprStatus_Sheet1.Cells(3, 4).Value = True Then
             strUpdateMode = "Revised"
@@ -225,21 +224,21 @@ Partial Public Class frmETDSReport
         If strUpdateMode <> "" And CheckTableExist(strTable) = True Then
             If blnIsMySql = False Then
                 Dim SummaryStr As String = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo) " & Chr(13) &
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q3',ReturnType,SectionCode as SCode,DateOfCredit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '140' " &
-                "From [" & strTable & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strUpdateMode & "' And Isnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  " &
-                " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit  Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '140' " &
+                "From [" & strTable & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & strUpdateMode & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  " &
+                " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate  Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call RunSql(SummaryStr)
             Else
                 Dim SummaryStr As String = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo) " & Chr(13) &
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q3',ReturnType,SectionCode as SCode,DateOfCredit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '140' " &
-                "From `" & strTable & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strUpdateMode & "' And Ifnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  " &
-                " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit  Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '140' " &
+                "From `" & strTable & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & strUpdateMode & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  " &
+                " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate  Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call RunSql(SummaryStr)
             End If
         End If
 
         strUpdateMode = ""
-        strTable = "TDS_Form140_26QTDS_" & Trim(frmAssesseeIndex.cboFY.Text.Replace("-", "_")) & "_Q4"
+        strTable = "TDSForm140_NonSalaryTDSTransaction_" & Trim(frmAssesseeIndex.cboFY.Text.Replace("-", "_"))
 
         If sprStatus_Sheet1.Cells(3, 5).Value = True Then
             strUpdateMode = "Revised"
@@ -250,15 +249,15 @@ Partial Public Class frmETDSReport
         If strUpdateMode <> "" And CheckTableExist(strTable) = True Then
             If blnIsMySql = False Then
                 Dim SummaryStr As String = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo) " & Chr(13) &
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q4',ReturnType,SectionCode as SCode,DateOfCredit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '140' " &
-                "From [" & strTable & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strUpdateMode & "' And Isnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  " &
-                " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit  Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '140' " &
+                "From [" & strTable & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & strUpdateMode & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  " &
+                " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate  Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call RunSql(SummaryStr)
             Else
                 Dim SummaryStr As String = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo) " & Chr(13) &
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q4',ReturnType,SectionCode as SCode,DateOfCredit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '140' " &
-                "From `" & strTable & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strUpdateMode & "' And Ifnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  " &
-                " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit  Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '140' " &
+                "From `" & strTable & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & strUpdateMode & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  " &
+                " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate  Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call RunSql(SummaryStr)
             End If
         End If
@@ -266,7 +265,7 @@ Partial Public Class frmETDSReport
         'Form27Q Q1
         strUpdateMode = ""
         ' Form 27Q reads status rows 4 (Original) and 5 (Revised) and tags its rows '144'.
-        strTable = "TDS_Form144_27QTDS_" & Trim(frmAssesseeIndex.cboFY.Text.Replace("-", "_")) & "_Q1"
+        strTable = "TDSForm144_NonResidentTDSTransaction_" & Trim(frmAssesseeIndex.cboFY.Text.Replace("-", "_"))
 
         If sprStatus_Sheet1.Cells(5, 2).Value = True Then
             strUpdateMode = "Revised"
@@ -277,21 +276,21 @@ Partial Public Class frmETDSReport
         If strUpdateMode <> "" And CheckTableExist(strTable) = True Then
             If blnIsMySql = False Then
                 Dim SummaryStr As String = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo) " & Chr(13) &
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q1',ReturnType,SectionCode as SCode,DateOfCredit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '144' " &
-                "From [" & strTable & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strUpdateMode & "' And Isnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  " &
-                " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit  Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '144' " &
+                "From [" & strTable & "] Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And ReturnType='" & strUpdateMode & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  " &
+                " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate  Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call RunSql(SummaryStr)
             Else
                 Dim SummaryStr As String = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo) " & Chr(13) &
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q1',ReturnType,SectionCode as SCode,DateOfCredit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '144' " &
-                "From `" & strTable & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strUpdateMode & "' And Ifnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  " &
-                " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit  Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '144' " &
+                "From `" & strTable & "` Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And ReturnType='" & strUpdateMode & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  " &
+                " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate  Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call RunSql(SummaryStr)
             End If
         End If
 
         strUpdateMode = ""
-        strTable = "TDS_Form144_27QTDS_" & Trim(frmAssesseeIndex.cboFY.Text.Replace("-", "_")) & "_Q2"
+        strTable = "TDSForm144_NonResidentTDSTransaction_" & Trim(frmAssesseeIndex.cboFY.Text.Replace("-", "_"))
 
         If sprStatus_Sheet1.Cells(5, 3).Value = True Then
             strUpdateMode = "Revised"
@@ -302,21 +301,21 @@ Partial Public Class frmETDSReport
         If strUpdateMode <> "" And CheckTableExist(strTable) = True Then
             If blnIsMySql = False Then
                 Dim SummaryStr As String = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo) " & Chr(13) &
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q2',ReturnType,SectionCode as SCode, DateOfCredit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '144' " &
-                "From " & strTable & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strUpdateMode & "' And Isnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  " &
-                " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit  Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '144' " &
+                "From " & strTable & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & strUpdateMode & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  " &
+                " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate  Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call RunSql(SummaryStr)
             Else
                 Dim SummaryStr As String = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo) " & Chr(13) &
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q2',ReturnType,SectionCode as SCode, DateOfCredit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '144' " &
-                "From " & strTable & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strUpdateMode & "' And Ifnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  " &
-                " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit  Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '144' " &
+                "From " & strTable & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & strUpdateMode & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  " &
+                " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate  Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call RunSql(SummaryStr)
             End If
         End If
 
         strUpdateMode = ""
-        strTable = "TDS_Form144_27QTDS_" & Trim(frmAssesseeIndex.cboFY.Text.Replace("-", "_")) & "_Q3"
+        strTable = "TDSForm144_NonResidentTDSTransaction_" & Trim(frmAssesseeIndex.cboFY.Text.Replace("-", "_"))
 
         If sprStatus_Sheet1.Cells(5, 4).Value = True Then
             strUpdateMode = "Revised"
@@ -327,21 +326,21 @@ Partial Public Class frmETDSReport
         If strUpdateMode <> "" And CheckTableExist(strTable) = True Then
             If blnIsMySql = False Then
                 Dim SummaryStr As String = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo) " & Chr(13) &
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q3',ReturnType,SectionCode as SCode, DateOfCredit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '144' " &
-                "From " & strTable & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strUpdateMode & "' And Isnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And isnull(UpdationMode,'') Not IN ('Delete')  " &
-                " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit  Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '144' " &
+                "From " & strTable & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & strUpdateMode & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And isnull(UpdationMode,'') Not IN ('Delete')  " &
+                " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate  Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call RunSql(SummaryStr)
             Else
                 Dim SummaryStr As String = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo) " & Chr(13) &
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q3',ReturnType,SectionCode as SCode, DateOfCredit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '144' " &
-                "From " & strTable & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strUpdateMode & "' And Ifnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And ifnull(UpdationMode,'') Not IN ('Delete')  " &
-                " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit  Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '144' " &
+                "From " & strTable & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & strUpdateMode & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And ifnull(UpdationMode,'') Not IN ('Delete')  " &
+                " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate  Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call RunSql(SummaryStr)
             End If
         End If
 
         strUpdateMode = ""
-        strTable = "TDS_Form144_27QTDS_" & Trim(frmAssesseeIndex.cboFY.Text.Replace("-", "_")) & "_Q4"
+        strTable = "TDSForm144_NonResidentTDSTransaction_" & Trim(frmAssesseeIndex.cboFY.Text.Replace("-", "_"))
 
         If sprStatus_Sheet1.Cells(5, 5).Value = True Then
             strUpdateMode = "Revised"
@@ -352,15 +351,15 @@ Partial Public Class frmETDSReport
         If strUpdateMode <> "" And CheckTableExist(strTable) = True Then
             If blnIsMySql = False Then
                 Dim SummaryStr As String = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo) " & Chr(13) &
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q4',ReturnType,SectionCode as SCode,DateOfCredit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '144' " &
-                "From " & strTable & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strUpdateMode & "' And Isnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  " &
-                " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit  Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '144' " &
+                "From " & strTable & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & strUpdateMode & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  " &
+                " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate  Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call RunSql(SummaryStr)
             Else
                 Dim SummaryStr As String = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo) " & Chr(13) &
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q4',ReturnType,SectionCode as SCode,DateOfCredit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '144' " &
-                "From " & strTable & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strUpdateMode & "' And Ifnull(DudecteePAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  " &
-                " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit  Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '144' " &
+                "From " & strTable & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & strUpdateMode & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  " &
+                " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate  Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call RunSql(SummaryStr)
             End If
         End If
@@ -368,7 +367,7 @@ Partial Public Class frmETDSReport
         'Form27EQ Q1
         strUpdateMode = ""
         ' Form 27EQ reads status rows 6 (Original) and 7 (Revised) and tags its rows '143'.
-        strTable = "TDS_Form143_27EQTCS_" & Trim(frmAssesseeIndex.cboFY.Text.Replace("-", "_")) & "_Q1"
+        strTable = "TDSForm143_NonSalaryTCSTransaction_" & Trim(frmAssesseeIndex.cboFY.Text.Replace("-", "_"))
 
         If sprStatus_Sheet1.Cells(7, 2).Value = True Then
             strUpdateMode = "Revised"
@@ -378,26 +377,26 @@ Partial Public Class frmETDSReport
 
         If strUpdateMode <> "" And CheckTableExist(strTable) = True Then
             If blnIsMySql = False Then
-                ' Form 27EQ is a collection return. PartyPAN, PartyName, CollectionCode,
-                ' DateOfDebit and TotalTaxCollected are stored in the PAN, name, SectionCode,
+                ' Form 27EQ is a collection return. Its PAN, DeducteeName, TDSSection,
+                ' PaymentDate and TotalTDS are stored in the PAN, name, SectionCode,
                 ' PaymentDate and TotalTDSDeducted columns. Tax collected therefore appears in the
                 ' same grid column as tax deducted.
                 Dim SummaryStr As String = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo) " & Chr(13) &
-                " Select AssesseeNo, PartyPAN, PartyName,'Q1',ReturnType,CollectionCode as SCode,DateOfDebit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '143' " &
-                "From " & strTable & " Where AssesseeNo = " & lblAssesseeNo.Text & " And  ReturnType='" & strUpdateMode & "' And Isnull(PartyPAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  " &
-                " Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit  Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '143' " &
+                "From " & strTable & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And  ReturnType='" & strUpdateMode & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  " &
+                " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate  Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call RunSql(SummaryStr)
             Else
                 Dim SummaryStr As String = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo) " & Chr(13) &
-                " Select AssesseeNo, PartyPAN, PartyName,'Q1',ReturnType,CollectionCode as SCode,DateOfDebit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '143' " &
-                "From " & strTable & " Where AssesseeNo = " & lblAssesseeNo.Text & " And  ReturnType='" & strUpdateMode & "' And Ifnull(PartyPAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  " &
-                " Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit  Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '143' " &
+                "From " & strTable & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And  ReturnType='" & strUpdateMode & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  " &
+                " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate  Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call RunSql(SummaryStr)
             End If
         End If
 
         strUpdateMode = ""
-        strTable = "TDS_Form143_27EQTCS_" & Trim(frmAssesseeIndex.cboFY.Text.Replace("-", "_")) & "_Q2"
+        strTable = "TDSForm143_NonSalaryTCSTransaction_" & Trim(frmAssesseeIndex.cboFY.Text.Replace("-", "_"))
 
         If sprStatus_Sheet1.Cells(7, 3).Value = True Then
             strUpdateMode = "Revised"
@@ -408,21 +407,21 @@ Partial Public Class frmETDSReport
         If strUpdateMode <> "" And CheckTableExist(strTable) = True Then
             If blnIsMySql = False Then
                 Dim SummaryStr As String = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo) " & Chr(13) &
-                " Select AssesseeNo, PartyPAN, PartyName,'Q2',ReturnType,CollectionCode as SCode,DateOfDebit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '143' " &
-                "From " & strTable & "  Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strUpdateMode & "' And Isnull(PartyPAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  " &
-                " Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit  Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '143' " &
+                "From " & strTable & "  Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & strUpdateMode & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  " &
+                " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate  Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call RunSql(SummaryStr)
             Else
                 Dim SummaryStr As String = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo) " & Chr(13) &
-                " Select AssesseeNo, PartyPAN, PartyName,'Q2',ReturnType,CollectionCode as SCode,DateOfDebit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '143' " &
-                "From " & strTable & "  Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strUpdateMode & "' And IFNULL (PartyPAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And IFNULL (UpdationMode,'') Not IN ('Delete')  " &
-                " Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit  Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '143' " &
+                "From " & strTable & "  Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & strUpdateMode & "' And IFNULL (PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And IFNULL (UpdationMode,'') Not IN ('Delete')  " &
+                " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate  Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call RunSql(SummaryStr)
             End If
         End If
 
         strUpdateMode = ""
-        strTable = "TDS_Form143_27EQTCS_" & Trim(frmAssesseeIndex.cboFY.Text.Replace("-", "_")) & "_Q3"
+        strTable = "TDSForm143_NonSalaryTCSTransaction_" & Trim(frmAssesseeIndex.cboFY.Text.Replace("-", "_"))
 
         If sprStatus_Sheet1.Cells(7, 4).Value = True Then
             strUpdateMode = "Revised"
@@ -433,21 +432,21 @@ Partial Public Class frmETDSReport
         If strUpdateMode <> "" And CheckTableExist(strTable) = True Then
             If blnIsMySql = False Then
                 Dim SummaryStr As String = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo) " & Chr(13) &
-                " Select AssesseeNo, PartyPAN, PartyName,'Q3',ReturnType,CollectionCode as SCode, DateOfDebit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '143' " &
-                "From " & strTable & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strUpdateMode & "' And Isnull(PartyPAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  " &
-                " Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit  Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '143' " &
+                "From " & strTable & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & strUpdateMode & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  " &
+                " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate  Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call RunSql(SummaryStr)
             Else
                 Dim SummaryStr As String = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo) " & Chr(13) &
-                " Select AssesseeNo, PartyPAN, PartyName,'Q3',ReturnType,CollectionCode as SCode, DateOfDebit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '143' " &
-                "From " & strTable & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strUpdateMode & "' And Ifnull(PartyPAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  " &
-                " Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit  Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '143' " &
+                "From " & strTable & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & strUpdateMode & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  " &
+                " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate  Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call RunSql(SummaryStr)
             End If
         End If
 
         strUpdateMode = ""
-        strTable = "TDS_Form143_27EQTCS_" & Trim(frmAssesseeIndex.cboFY.Text.Replace("-", "_")) & "_Q4"
+        strTable = "TDSForm143_NonSalaryTCSTransaction_" & Trim(frmAssesseeIndex.cboFY.Text.Replace("-", "_"))
 
         If sprStatus_Sheet1.Cells(7, 5).Value = True Then
             strUpdateMode = "Revised"
@@ -458,15 +457,15 @@ Partial Public Class frmETDSReport
         If strUpdateMode <> "" And CheckTableExist(strTable) = True Then
             If blnIsMySql = False Then
                 Dim SummaryStr As String = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo) " & Chr(13) &
-                " Select AssesseeNo, PartyPAN, PartyName,'Q4',ReturnType,CollectionCode as SCode, DateOfDebit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '143' " &
-                "From " & strTable & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strUpdateMode & "' And Isnull(PartyPAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  " &
-                " Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit  Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '143' " &
+                "From " & strTable & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & strUpdateMode & "' And Isnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Isnull(UpdationMode,'') Not IN ('Delete')  " &
+                " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate  Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call RunSql(SummaryStr)
             Else
                 Dim SummaryStr As String = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo) " & Chr(13) &
-                " Select AssesseeNo, PartyPAN, PartyName,'Q4',ReturnType,CollectionCode as SCode, DateOfDebit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '143' " &
-                "From " & strTable & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strUpdateMode & "' And Ifnull(PartyPAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  " &
-                " Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit  Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '143' " &
+                "From " & strTable & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & strUpdateMode & "' And Ifnull(PAN,'') NOT IN ('PANNOTAVBL','PANAPPLIED','PANINVALID','') And Ifnull(UpdationMode,'') Not IN ('Delete')  " &
+                " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate  Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Call RunSql(SummaryStr)
             End If
         End If

@@ -33,7 +33,7 @@ Partial Public Class frmETDSReport
         ' The financial year text from the assessee index has its hyphens turned into underscores
         ' to build the per-year, per-quarter table name, with the quarter number appended after
         ' _Q.
-        strTableName = "TDS138_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q" & 1
+        strTableName = "TDSForm138_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         ' In sprStatus each form uses a pair of rows, the even row for Original and the odd row
         ' for Revised, with columns 2 to 5 for Q1 to Q4. Revised is tested first, so it is used
         ' when both are ticked; when neither is ticked the quarter is left out of the summary.
@@ -57,20 +57,20 @@ Partial Public Class frmETDSReport
                 ' entries for one PAN under one section paying 10000 and 5000 become one row of
                 ' 15000. The literal '138' is stored as FormNo so the report can show the source
                 ' form.
-                strSql = strSql & "Select AssesseeNo, PAN, EmployeeName,'Q1',ReturnType,SectionCode as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '138' From " & strTableName
-                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode"
+                strSql = strSql & "Select AssesseeNo, PAN, EmployeeName,'Q1',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '138' From " & strTableName
+                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And ReturnType='" & strReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection"
                 RunSql(strSql)
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   "
-                strSql = strSql & "Select AssesseeNo, PAN, EmployeeName,'Q1',ReturnType,SectionCode as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '138' From " & strTableName
-                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode"
+                strSql = strSql & "Select AssesseeNo, PAN, EmployeeName,'Q1',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '138' From " & strTableName
+                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And ReturnType='" & strReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection"
                 RunSql(strSql)
             End If
         End If
 
         strReturnType = ""
         ' Same steps as Q1, reading column 3 of the status sheet.
-        strTableName = "TDS138_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q" & 2
+        strTableName = "TDSForm138_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(1, 3).Value = True Then
             strReturnType = "Revised"
         ElseIf sprStatus_Sheet1.Cells(0, 3).Value = True Then
@@ -80,20 +80,20 @@ Partial Public Class frmETDSReport
         If strReturnType <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   "
-                strSql = strSql & "Select AssesseeNo, PAN, EmployeeName,'Q2',ReturnType,SectionCode as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted , '138' From " & strTableName
-                strSql = strSql & " Where AssesseeNo = " & lnAssesseeNo & " And ReturnType='" & strReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode"
+                strSql = strSql & "Select AssesseeNo, PAN, EmployeeName,'Q2',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted , '138' From " & strTableName
+                strSql = strSql & " Where AssesseeNo = " & lnAssesseeNo & " And Quarter='Q2' And ReturnType='" & strReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection"
                 RunSql(strSql)
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   "
-                strSql = strSql & "Select AssesseeNo, PAN, EmployeeName,'Q2',ReturnType,SectionCode as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted , '138' From " & strTableName
-                strSql = strSql & " Where AssesseeNo = " & lnAssesseeNo & " And ReturnType='" & strReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode"
+                strSql = strSql & "Select AssesseeNo, PAN, EmployeeName,'Q2',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted , '138' From " & strTableName
+                strSql = strSql & " Where AssesseeNo = " & lnAssesseeNo & " And Quarter='Q2' And ReturnType='" & strReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection"
                 RunSql(strSql)
             End If
         End If
 
         strReturnType = ""
         ' Same steps as Q1, reading column 4 of the status sheet.
-        strTableName = "TDS138_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q" & 3
+        strTableName = "TDSForm138_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(1, 4).Value = True Then
             strReturnType = "Revised"
         ElseIf sprStatus_Sheet1.Cells(0, 4).Value = True Then
@@ -103,20 +103,20 @@ Partial Public Class frmETDSReport
         If strReturnType <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   "
-                strSql = strSql & "Select AssesseeNo, PAN, EmployeeName,'Q3',ReturnType,SectionCode as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '138' From " & strTableName
-                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode"
+                strSql = strSql & "Select AssesseeNo, PAN, EmployeeName,'Q3',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '138' From " & strTableName
+                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & strReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection"
                 RunSql(strSql)
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   "
-                strSql = strSql & "Select AssesseeNo, PAN, EmployeeName,'Q3',ReturnType,SectionCode as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '138' From " & strTableName
-                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode"
+                strSql = strSql & "Select AssesseeNo, PAN, EmployeeName,'Q3',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '138' From " & strTableName
+                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & strReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection"
                 RunSql(strSql)
             End If
         End If
 
         strReturnType = ""
         ' Same steps as Q1, reading column 5 of the status sheet.
-        strTableName = "TDS138_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q" & 4
+        strTableName = "TDSForm138_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(1, 5).Value = True Then
             strReturnType = "Revised"
         ElseIf sprStatus_Sheet1.Cells(0, 5).Value = True Then
@@ -126,23 +126,23 @@ Partial Public Class frmETDSReport
         If strReturnType <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   "
-                strSql = strSql & "Select AssesseeNo, PAN, EmployeeName,'Q4',ReturnType,SectionCode as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '138' From " & strTableName
-                strSql = strSql & " Where AssesseeNo = " & lnAssesseeNo & " And ReturnType='" & strReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode"
+                strSql = strSql & "Select AssesseeNo, PAN, EmployeeName,'Q4',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '138' From " & strTableName
+                strSql = strSql & " Where AssesseeNo = " & lnAssesseeNo & " And Quarter='Q4' And ReturnType='" & strReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection"
                 RunSql(strSql)
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   "
-                strSql = strSql & "Select AssesseeNo, PAN, EmployeeName,'Q4',ReturnType,SectionCode as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '138' From " & strTableName
-                strSql = strSql & " Where AssesseeNo = " & lnAssesseeNo & " And ReturnType='" & strReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode"
+                strSql = strSql & "Select AssesseeNo, PAN, EmployeeName,'Q4',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '138' From " & strTableName
+                strSql = strSql & " Where AssesseeNo = " & lnAssesseeNo & " And Quarter='Q4' And ReturnType='" & strReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection"
                 RunSql(strSql)
             End If
         End If
 
         'TDS 140 -Form 26Q Summary
         strReturnType = ""
-        ' The 26Q tables use DudecteePAN, DudecteeName, AmountOfPayment and TotalTaxDeducted,
+        ' The 26Q rows keep the code in TDSSection and the tax in TotalTDS,
         ' mapped here onto the common summary columns; status rows 2 and 3 hold this form's
         ' Original and Revised flags.
-        strTableName = "TDS_Form140_26QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q" & 1
+        strTableName = "TDSForm140_NonSalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(3, 2).Value = True Then
             strReturnType = "Revised"
         ElseIf sprStatus_Sheet1.Cells(2, 2).Value = True Then
@@ -152,19 +152,19 @@ Partial Public Class frmETDSReport
         If strReturnType <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   "
-                strSql = strSql & "Select AssesseeNo, DudecteePAN, DudecteeName,'Q1',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '140' From " & strTableName
-                strSql = strSql & " Where AssesseeNo = " & lnAssesseeNo & " And ReturnType='" & strReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                strSql = strSql & "Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '140' From " & strTableName
+                strSql = strSql & " Where AssesseeNo = " & lnAssesseeNo & " And Quarter='Q1' And ReturnType='" & strReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   "
-                strSql = strSql & "Select AssesseeNo, DudecteePAN, DudecteeName,'Q1',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '140' From " & strTableName
-                strSql = strSql & " Where AssesseeNo = " & lnAssesseeNo & " And ReturnType='" & strReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                strSql = strSql & "Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '140' From " & strTableName
+                strSql = strSql & " Where AssesseeNo = " & lnAssesseeNo & " And Quarter='Q1' And ReturnType='" & strReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete')  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             End If
         End If
 
         strReturnType = ""
-        strTableName = "TDS_Form140_26QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q" & 2
+        strTableName = "TDSForm140_NonSalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(3, 3).Value = True Then
             strReturnType = "Revised"
         ElseIf sprStatus_Sheet1.Cells(2, 3).Value = True Then
@@ -174,20 +174,20 @@ Partial Public Class frmETDSReport
         If strReturnType <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   "
-                strSql = strSql & "Select AssesseeNo, DudecteePAN, DudecteeName,'Q2',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '140' From " & strTableName
-                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                strSql = strSql & "Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '140' From " & strTableName
+                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & strReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   "
-                strSql = strSql & "Select AssesseeNo, DudecteePAN, DudecteeName,'Q2',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '140' From " & strTableName
-                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                strSql = strSql & "Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '140' From " & strTableName
+                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & strReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             End If
         End If
 
 
         strReturnType = ""
-        strTableName = "TDS_Form140_26QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q" & 3
+        strTableName = "TDSForm140_NonSalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(3, 4).Value = True Then
             strReturnType = "Revised"
         ElseIf sprStatus_Sheet1.Cells(2, 4).Value = True Then
@@ -197,19 +197,19 @@ Partial Public Class frmETDSReport
         If strReturnType <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   "
-                strSql = strSql & "Select AssesseeNo, DudecteePAN, DudecteeName,'Q3',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '140' From " & strTableName
-                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                strSql = strSql & "Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '140' From " & strTableName
+                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & strReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   "
-                strSql = strSql & "Select AssesseeNo, DudecteePAN, DudecteeName,'Q3',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '140' From " & strTableName
-                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                strSql = strSql & "Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '140' From " & strTableName
+                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & strReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             End If
         End If
 
         strReturnType = ""
-        strTableName = "TDS_Form140_26QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q" & 4
+        strTableName = "TDSForm140_NonSalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(3, 5).Value = True Then
             strReturnType = "Revised"
         ElseIf sprStatus_Sheet1.Cells(2, 5).Value = True Then
@@ -219,13 +219,13 @@ Partial Public Class frmETDSReport
         If strReturnType <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   "
-                strSql = strSql & "Select AssesseeNo, DudecteePAN, DudecteeName,'Q4',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '140' From " & strTableName
-                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                strSql = strSql & "Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '140' From " & strTableName
+                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & strReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   "
-                strSql = strSql & "Select AssesseeNo, DudecteePAN, DudecteeName,'Q4',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '140' From " & strTableName
-                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                strSql = strSql & "Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '140' From " & strTableName
+                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & strReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             End If
         End If
@@ -233,7 +233,7 @@ Partial Public Class frmETDSReport
         'TDS 144 -Form 27Q Summary
         strReturnType = ""
         ' Same column mapping as 26Q, read from status rows 4 and 5 and tagged with FormNo '144'.
-        strTableName = "TDS_Form144_27QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q" & 1
+        strTableName = "TDSForm144_NonResidentTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(5, 2).Value = True Then
             strReturnType = "Revised"
         ElseIf sprStatus_Sheet1.Cells(4, 2).Value = True Then
@@ -243,19 +243,19 @@ Partial Public Class frmETDSReport
         If strReturnType <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   "
-                strSql = strSql & "Select AssesseeNo, DudecteePAN, DudecteeName,'Q1',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '144' From " & strTableName
-                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                strSql = strSql & "Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '144' From " & strTableName
+                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And ReturnType='" & strReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   "
-                strSql = strSql & "Select AssesseeNo, DudecteePAN, DudecteeName,'Q1',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '144' From " & strTableName
-                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                strSql = strSql & "Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '144' From " & strTableName
+                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And ReturnType='" & strReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             End If
         End If
 
         strReturnType = ""
-        strTableName = "TDS_Form144_27QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q" & 2
+        strTableName = "TDSForm144_NonResidentTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(5, 3).Value = True Then
             strReturnType = "Revised"
         ElseIf sprStatus_Sheet1.Cells(4, 3).Value = True Then
@@ -265,19 +265,19 @@ Partial Public Class frmETDSReport
         If strReturnType <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   "
-                strSql = strSql & "Select AssesseeNo, DudecteePAN, DudecteeName,'Q2',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '144' From " & strTableName
-                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                strSql = strSql & "Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '144' From " & strTableName
+                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & strReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   "
-                strSql = strSql & "Select AssesseeNo, DudecteePAN, DudecteeName,'Q2',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '144' From " & strTableName
-                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                strSql = strSql & "Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '144' From " & strTableName
+                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & strReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             End If
         End If
 
         strReturnType = ""
-        strTableName = "TDS_Form144_27QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q" & 3
+        strTableName = "TDSForm144_NonResidentTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(5, 4).Value = True Then
             strReturnType = "Revised"
         ElseIf sprStatus_Sheet1.Cells(4, 4).Value = True Then
@@ -287,19 +287,19 @@ Partial Public Class frmETDSReport
         If strReturnType <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   "
-                strSql = strSql & "Select AssesseeNo, DudecteePAN, DudecteeName,'Q3',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '144' From " & strTableName
-                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                strSql = strSql & "Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '144' From " & strTableName
+                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & strReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   "
-                strSql = strSql & "Select AssesseeNo, DudecteePAN, DudecteeName,'Q3',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '144' From " & strTableName
-                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                strSql = strSql & "Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '144' From " & strTableName
+                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & strReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             End If
         End If
 
         strReturnType = ""
-        strTableName = "TDS_Form144_27QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q" & 4
+        strTableName = "TDSForm144_NonResidentTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(5, 5).Value = True Then
             strReturnType = "Revised"
         ElseIf sprStatus_Sheet1.Cells(4, 5).Value = True Then
@@ -309,13 +309,13 @@ Partial Public Class frmETDSReport
         If strReturnType <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   "
-                strSql = strSql & "Select AssesseeNo, DudecteePAN, DudecteeName,'Q4',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '144' From " & strTableName
-                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                strSql = strSql & "Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '144' From " & strTableName
+                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & strReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   "
-                strSql = strSql & "Select AssesseeNo, DudecteePAN, DudecteeName,'Q4',ReturnType,SectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '144' From " & strTableName
-                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode"
+                strSql = strSql & "Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '144' From " & strTableName
+                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & strReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             End If
         End If
@@ -326,7 +326,7 @@ Partial Public Class frmETDSReport
         ' Collection rows go into the same summary columns as deductions: CollectionCode fills
         ' SectionCode and TotalTaxCollected fills TotalTDSDeducted, so collection codes are sorted
         ' and totalled alongside deduction sections. Status rows 6 and 7 hold this form's flags.
-        strTableName = "TDS_Form143_27EQTCS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q" & 1
+        strTableName = "TDSForm143_NonSalaryTCSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(7, 2).Value = True Then
             strReturnType = "Revised"
         ElseIf sprStatus_Sheet1.Cells(6, 2).Value = True Then
@@ -336,19 +336,19 @@ Partial Public Class frmETDSReport
         If strReturnType <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   "
-                strSql = strSql & "Select AssesseeNo, PartyPAN, PartyName,'Q1',ReturnType,CollectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '143' From " & strTableName
-                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode"
+                strSql = strSql & "Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '143' From " & strTableName
+                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And ReturnType='" & strReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   "
-                strSql = strSql & "Select AssesseeNo, PartyPAN, PartyName,'Q1',ReturnType,CollectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '143' From " & strTableName
-                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode"
+                strSql = strSql & "Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '143' From " & strTableName
+                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And ReturnType='" & strReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             End If
         End If
 
         strReturnType = ""
-        strTableName = "TDS_Form143_27EQTCS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q" & 2
+        strTableName = "TDSForm143_NonSalaryTCSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(7, 3).Value = True Then
             strReturnType = "Revised"
         ElseIf sprStatus_Sheet1.Cells(6, 3).Value = True Then
@@ -358,19 +358,19 @@ Partial Public Class frmETDSReport
         If strReturnType <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   "
-                strSql = strSql & "Select AssesseeNo, PartyPAN, PartyName,'Q2',ReturnType,CollectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '143' From " & strTableName
-                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode"
+                strSql = strSql & "Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '143' From " & strTableName
+                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & strReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   "
-                strSql = strSql & "Select AssesseeNo, PartyPAN, PartyName,'Q2',ReturnType,CollectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '143' From " & strTableName
-                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode"
+                strSql = strSql & "Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '143' From " & strTableName
+                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & strReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             End If
         End If
 
         strReturnType = ""
-        strTableName = "TDS_Form143_27EQTCS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q" & 3
+        strTableName = "TDSForm143_NonSalaryTCSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(7, 4).Value = True Then
             strReturnType = "Revised"
         ElseIf sprStatus_Sheet1.Cells(6, 4).Value = True Then
@@ -380,19 +380,19 @@ Partial Public Class frmETDSReport
         If strReturnType <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   "
-                strSql = strSql & "Select AssesseeNo, PartyPAN, PartyName,'Q3',ReturnType,CollectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '143' From " & strTableName
-                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode"
+                strSql = strSql & "Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '143' From " & strTableName
+                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & strReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   "
-                strSql = strSql & "Select AssesseeNo, PartyPAN, PartyName,'Q3',ReturnType,CollectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '143' From " & strTableName
-                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode"
+                strSql = strSql & "Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '143' From " & strTableName
+                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & strReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             End If
         End If
 
         strReturnType = ""
-        strTableName = "TDS_Form143_27EQTCS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q" & 4
+        strTableName = "TDSForm143_NonSalaryTCSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(7, 5).Value = True Then
             strReturnType = "Revised"
         ElseIf sprStatus_Sheet1.Cells(6, 5).Value = True Then
@@ -402,13 +402,13 @@ Partial Public Class frmETDSReport
         If strReturnType <> "" And CheckTableExist(strTableName) = True Then
             If blnIsMySql = False Then
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   "
-                strSql = strSql & "Select AssesseeNo, PartyPAN, PartyName,'Q4',ReturnType,CollectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '143' From " & strTableName
-                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode"
+                strSql = strSql & "Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '143' From " & strTableName
+                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & strReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             Else
                 strSql = "Insert INTO TDS_TDSSummary  (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,TotalPaymentMade,TotalTDSDeducted,FormNo)   "
-                strSql = strSql & "Select AssesseeNo, PartyPAN, PartyName,'Q4',ReturnType,CollectionCode as SCode, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '143' From " & strTableName
-                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & strReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode"
+                strSql = strSql & "Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '143' From " & strTableName
+                strSql = strSql & " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & strReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete')   Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection"
                 RunSql(strSql)
             End If
         End If

@@ -73,9 +73,9 @@ Partial Public Class frmETDSReport
         Dim ReturnType As String = ""
 
         ' The financial-year text has each hyphen turned into an underscore to form the table
-        ' name. The grid must hold the same text the quarterly tables were created with, or no
+        ' name. The grid must hold the same text the year tables were created with, or no
         ' table is found.
-        TableName = "TDS138_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
+        TableName = "TDSForm138_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         ' sprStatus_Sheet1 holds two rows per form: the even row means Original and the odd row
         ' means Revised. Columns 2 to 5 are Q1 to Q4. Rows 0/1 are form 138, 2/3 are 140, 4/5 are
         ' 144 and 6/7 are 143. Revised is tested first, so a quarter with both boxes ticked takes
@@ -104,18 +104,18 @@ Partial Public Class frmETDSReport
                 ' because TDS_TDSSummary has no other way to tell the source tables apart.
                 strQuery = "Insert INTO TDS_TDSSummary " & _
                 " (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, PAN, EmployeeName,'Q1',ReturnType,SectionCode as SCode,DateOfPayment, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '138' From " & TableName & _
-                " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & ReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete') " & _
-                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment" & _
-                " Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment"
+                " Select AssesseeNo, PAN, EmployeeName,'Q1',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '138' From " & TableName & _
+                " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And ReturnType='" & ReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete') " & _
+                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate" & _
+                " Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate"
                 Connect.RunSql(strQuery)
             Else
                 strQuery = "Insert INTO TDS_TDSSummary " & _
                 " (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, PAN, EmployeeName,'Q1',ReturnType,SectionCode as SCode,DateOfPayment, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '138' From " & TableName & _
-                " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & ReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
-                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment" & _
-                " Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment"
+                " Select AssesseeNo, PAN, EmployeeName,'Q1',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '138' From " & TableName & _
+                " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And ReturnType='" & ReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
+                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate" & _
+                " Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate"
                 Connect.RunSql(strQuery)
             End If
 
@@ -125,7 +125,7 @@ Partial Public Class frmETDSReport
         ' ticked for this one.
         ReturnType = ""
 
-        TableName = "TDS138_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
+        TableName = "TDSForm138_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(1, 3).Value = True Then
             ReturnType = "Revised"
         ElseIf sprStatus_Sheet1.Cells(0, 3).Value = True Then
@@ -137,18 +137,18 @@ Partial Public Class frmETDSReport
             If blnIsMySql = False Then
                 strQuery = "Insert INTO TDS_TDSSummary " & _
                 " (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, PAN, EmployeeName,'Q2',ReturnType,SectionCode as SCode, DateOfPayment,Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted , '138' From " & TableName & _
-                " Where AssesseeNo = " & lnAssesseeNo & " And ReturnType='" & ReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete') " & _
-                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment" & _
-                " Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment"
+                " Select AssesseeNo, PAN, EmployeeName,'Q2',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted , '138' From " & TableName & _
+                " Where AssesseeNo = " & lnAssesseeNo & " And Quarter='Q2' And ReturnType='" & ReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete') " & _
+                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate" & _
+                " Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate"
                 Connect.RunSql(strQuery)
             Else
                 strQuery = "Insert INTO TDS_TDSSummary " & _
                 " (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, PAN, EmployeeName,'Q2',ReturnType,SectionCode as SCode, DateOfPayment,Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted , '138' From " & TableName & _
-                " Where AssesseeNo = " & lnAssesseeNo & " And ReturnType='" & ReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
-                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment" & _
-                " Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment"
+                " Select AssesseeNo, PAN, EmployeeName,'Q2',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted , '138' From " & TableName & _
+                " Where AssesseeNo = " & lnAssesseeNo & " And Quarter='Q2' And ReturnType='" & ReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
+                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate" & _
+                " Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate"
                 Connect.RunSql(strQuery)
             End If
 
@@ -156,7 +156,7 @@ Partial Public Class frmETDSReport
 
         ReturnType = ""
 
-        TableName = "TDS138_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
+        TableName = "TDSForm138_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(1, 4).Value = True Then
             ReturnType = "Revised"
         ElseIf sprStatus_Sheet1.Cells(0, 4).Value = True Then
@@ -168,18 +168,18 @@ Partial Public Class frmETDSReport
             If blnIsMySql = False Then
                 strQuery = "Insert INTO TDS_TDSSummary " & _
                 " (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, PAN, EmployeeName,'Q3',ReturnType,SectionCode as SCode, DateOfPayment,Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '138' From " & TableName & _
-                " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & ReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete') " & _
-                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment" & _
-                " Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment"
+                " Select AssesseeNo, PAN, EmployeeName,'Q3',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '138' From " & TableName & _
+                " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & ReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete') " & _
+                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate" & _
+                " Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate"
                 Connect.RunSql(strQuery)
             Else
                 strQuery = "Insert INTO TDS_TDSSummary " & _
                 " (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, PAN, EmployeeName,'Q3',ReturnType,SectionCode as SCode, DateOfPayment,Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '138' From " & TableName & _
-                " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & ReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
-                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment" & _
-                " Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment"
+                " Select AssesseeNo, PAN, EmployeeName,'Q3',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '138' From " & TableName & _
+                " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & ReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
+                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate" & _
+                " Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate"
                 Connect.RunSql(strQuery)
             End If
 
@@ -187,7 +187,7 @@ Partial Public Class frmETDSReport
 
         ReturnType = ""
 
-        TableName = "TDS138_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
+        TableName = "TDSForm138_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(1, 5).Value = True Then
             ReturnType = "Revised"
         ElseIf sprStatus_Sheet1.Cells(0, 5).Value = True Then
@@ -199,18 +199,18 @@ Partial Public Class frmETDSReport
             If blnIsMySql = False Then
                 strQuery = "Insert INTO TDS_TDSSummary " & _
                 " (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, PAN, EmployeeName,'Q4',ReturnType,SectionCode as SCode,DateOfPayment, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '138' From " & TableName & _
-                " Where AssesseeNo = " & lnAssesseeNo & " And ReturnType='" & ReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete') " & _
-                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment" & _
-                " Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment"
+                " Select AssesseeNo, PAN, EmployeeName,'Q4',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '138' From " & TableName & _
+                " Where AssesseeNo = " & lnAssesseeNo & " And Quarter='Q4' And ReturnType='" & ReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete') " & _
+                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate" & _
+                " Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate"
                 Connect.RunSql(strQuery)
             Else
                 strQuery = "Insert INTO TDS_TDSSummary " & _
                 " (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, PAN, EmployeeName,'Q4',ReturnType,SectionCode as SCode,DateOfPayment, Sum(AmountPaid) as PaymentMade, Sum(TotalTDSDeducted) as TDSDeducted, '138' From " & TableName & _
-                " Where AssesseeNo = " & lnAssesseeNo & " And ReturnType='" & ReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
-                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment" & _
-                " Order By AssesseeNo, PAN, EmployeeName,ReturnType,SectionCode,DateOfPayment"
+                " Select AssesseeNo, PAN, EmployeeName,'Q4',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '138' From " & TableName & _
+                " Where AssesseeNo = " & lnAssesseeNo & " And Quarter='Q4' And ReturnType='" & ReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
+                " Group By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate" & _
+                " Order By AssesseeNo, PAN, EmployeeName,ReturnType,TDSSection,PaymentDate"
                 Connect.RunSql(strQuery)
             End If
 
@@ -218,10 +218,9 @@ Partial Public Class frmETDSReport
 
         ReturnType = ""
 
-        ' Form 140 tables name their columns differently. DudecteePAN and DudecteeName fill PAN
-        ' and DeducteeName, DateOfCredit fills PaymentDate, and AmountOfPayment and
-        ' TotalTaxDeducted fill the two amounts.
-        TableName = "TDS_Form140_26QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
+        ' Form 140 rows keep the code in TDSSection, and AmountPaid and TotalTDS fill the two
+        ' amounts.
+        TableName = "TDSForm140_NonSalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(3, 2).Value = True Then
             ReturnType = "Revised"
         ElseIf sprStatus_Sheet1.Cells(2, 2).Value = True Then
@@ -233,25 +232,25 @@ Partial Public Class frmETDSReport
             If blnIsMySql = False Then
                 strQuery = "Insert INTO TDS_TDSSummary " & _
                 " (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q1',ReturnType,SectionCode as SCode, DateOfCredit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '140' From " & TableName & _
-                " Where AssesseeNo = " & lnAssesseeNo & " And ReturnType='" & ReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete') " & _
-                " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit" & _
-                " Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '140' From " & TableName & _
+                " Where AssesseeNo = " & lnAssesseeNo & " And Quarter='Q1' And ReturnType='" & ReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete') " & _
+                " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate" & _
+                " Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Connect.RunSql(strQuery)
             Else
                 strQuery = "Insert INTO TDS_TDSSummary " & _
                 " (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q1',ReturnType,SectionCode as SCode, DateOfCredit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '140' From " & TableName & _
-                " Where AssesseeNo = " & lnAssesseeNo & " And ReturnType='" & ReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
-                " Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit" & _
-                " Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '140' From " & TableName & _
+                " Where AssesseeNo = " & lnAssesseeNo & " And Quarter='Q1' And ReturnType='" & ReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
+                " Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate" & _
+                " Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Connect.RunSql(strQuery)
             End If
         End If
 
         ReturnType = ""
 
-        TableName = "TDS_Form140_26QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
+        TableName = "TDSForm140_NonSalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(3, 3).Value = True Then
             ReturnType = "Revised"
         ElseIf sprStatus_Sheet1.Cells(2, 3).Value = True Then
@@ -263,18 +262,18 @@ Partial Public Class frmETDSReport
             If blnIsMySql = False Then
                 strQuery = "Insert INTO TDS_TDSSummary " & _
                 " (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q2',ReturnType,SectionCode as SCode, DateOfCredit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '140' From " & TableName & _
-                " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & ReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit" & _
-                " Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '140' From " & TableName & _
+                " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & ReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate" & _
+                " Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Connect.RunSql(strQuery)
             Else
                 strQuery = "Insert INTO TDS_TDSSummary " & _
                 " (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q2',ReturnType,SectionCode as SCode, DateOfCredit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '140' From " & TableName & _
-                " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & ReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit" & _
-                " Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '140' From " & TableName & _
+                " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & ReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate" & _
+                " Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Connect.RunSql(strQuery)
             End If
 
@@ -282,7 +281,7 @@ Partial Public Class frmETDSReport
 
         ReturnType = ""
 
-        TableName = "TDS_Form140_26QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
+        TableName = "TDSForm140_NonSalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(3, 4).Value = True Then
             ReturnType = "Revised"
         ElseIf sprStatus_Sheet1.Cells(2, 4).Value = True Then
@@ -294,25 +293,25 @@ Partial Public Class frmETDSReport
             If blnIsMySql = False Then
                 strQuery = "Insert INTO TDS_TDSSummary " & _
                 " (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q3',ReturnType,SectionCode as SCode, DateOfCredit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '140' From " & TableName & _
-                " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & ReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit" & _
-                " Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '140' From " & TableName & _
+                " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & ReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate" & _
+                " Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Connect.RunSql(strQuery)
             Else
                 strQuery = "Insert INTO TDS_TDSSummary " & _
                 " (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q3',ReturnType,SectionCode as SCode, DateOfCredit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '140' From " & TableName & _
-                " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & ReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit" & _
-                " Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '140' From " & TableName & _
+                " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & ReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate" & _
+                " Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Connect.RunSql(strQuery)
             End If
         End If
 
         ReturnType = ""
 
-        TableName = "TDS_Form140_26QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
+        TableName = "TDSForm140_NonSalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(3, 5).Value = True Then
             ReturnType = "Revised"
         ElseIf sprStatus_Sheet1.Cells(2, 5).Value = True Then
@@ -324,18 +323,18 @@ Partial Public Class frmETDSReport
             If blnIsMySql = False Then
                 strQuery = "Insert INTO TDS_TDSSummary " & _
                 " (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q4',ReturnType,SectionCode as SCode, DateOfCredit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '140' From " & TableName & _
-                " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & ReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit" & _
-                " Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '140' From " & TableName & _
+                " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & ReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate" & _
+                " Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Connect.RunSql(strQuery)
             Else
                 strQuery = "Insert INTO TDS_TDSSummary " & _
                 " (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q4',ReturnType,SectionCode as SCode, DateOfCredit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '140' From " & TableName & _
-                " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & ReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit" & _
-                " Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '140' From " & TableName & _
+                " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & ReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate" & _
+                " Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Connect.RunSql(strQuery)
             End If
         End If
@@ -345,7 +344,7 @@ Partial Public Class frmETDSReport
 
         ' Form 144 tables use the same column names as form 140, so the mapping is identical apart
         ' from the form tag '144'.
-        TableName = "TDS_Form144_27QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
+        TableName = "TDSForm144_NonResidentTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(5, 2).Value = True Then
             ReturnType = "Revised"
         ElseIf sprStatus_Sheet1.Cells(4, 2).Value = True Then
@@ -357,25 +356,25 @@ Partial Public Class frmETDSReport
             If blnIsMySql = False Then
                 strQuery = "Insert INTO TDS_TDSSummary " & _
                 " (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q1',ReturnType,SectionCode as SCode,DateOfCredit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '144' From " & TableName & _
-                " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & ReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit" & _
-                " Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '144' From " & TableName & _
+                " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And ReturnType='" & ReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate" & _
+                " Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Connect.RunSql(strQuery)
             Else
                 strQuery = "Insert INTO TDS_TDSSummary " & _
                 " (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q1',ReturnType,SectionCode as SCode,DateOfCredit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '144' From " & TableName & _
-                " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & ReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit" & _
-                " Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '144' From " & TableName & _
+                " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And ReturnType='" & ReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate" & _
+                " Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Connect.RunSql(strQuery)
             End If
         End If
 
         ReturnType = ""
 
-        TableName = "TDS_Form144_27QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
+        TableName = "TDSForm144_NonResidentTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(5, 3).Value = True Then
             ReturnType = "Revised"
         ElseIf sprStatus_Sheet1.Cells(4, 3).Value = True Then
@@ -387,18 +386,18 @@ Partial Public Class frmETDSReport
             If blnIsMySql = False Then
                 strQuery = "Insert INTO TDS_TDSSummary " & _
                 " (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q2',ReturnType,SectionCode as SCode, DateOfCredit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '144' From " & TableName & _
-                " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & ReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit" & _
-                " Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '144' From " & TableName & _
+                " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & ReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate" & _
+                " Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Connect.RunSql(strQuery)
             Else
                 strQuery = "Insert INTO TDS_TDSSummary " & _
                 " (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q2',ReturnType,SectionCode as SCode, DateOfCredit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '144' From " & TableName & _
-                " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & ReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit" & _
-                " Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '144' From " & TableName & _
+                " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & ReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate" & _
+                " Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Connect.RunSql(strQuery)
             End If
 
@@ -406,7 +405,7 @@ Partial Public Class frmETDSReport
 
         ReturnType = ""
 
-        TableName = "TDS_Form144_27QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
+        TableName = "TDSForm144_NonResidentTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(5, 4).Value = True Then
             ReturnType = "Revised"
         ElseIf sprStatus_Sheet1.Cells(4, 4).Value = True Then
@@ -418,18 +417,18 @@ Partial Public Class frmETDSReport
             If blnIsMySql = False Then
                 strQuery = "Insert INTO TDS_TDSSummary " & _
                 " (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q3',ReturnType,SectionCode as SCode, DateOfCredit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '144' From " & TableName & _
-                " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & ReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit" & _
-                " Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '144' From " & TableName & _
+                " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & ReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate" & _
+                " Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Connect.RunSql(strQuery)
             Else
                 strQuery = "Insert INTO TDS_TDSSummary " & _
                 " (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q3',ReturnType,SectionCode as SCode, DateOfCredit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '144' From " & TableName & _
-                " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & ReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit" & _
-                " Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '144' From " & TableName & _
+                " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & ReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate" & _
+                " Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Connect.RunSql(strQuery)
             End If
 
@@ -437,7 +436,7 @@ Partial Public Class frmETDSReport
 
         ReturnType = ""
 
-        TableName = "TDS_Form144_27QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
+        TableName = "TDSForm144_NonResidentTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(5, 5).Value = True Then
             ReturnType = "Revised"
         ElseIf sprStatus_Sheet1.Cells(4, 5).Value = True Then
@@ -449,18 +448,18 @@ Partial Public Class frmETDSReport
             If blnIsMySql = False Then
                 strQuery = "Insert INTO TDS_TDSSummary " & _
                 " (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q4',ReturnType,SectionCode as SCode,DateOfCredit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '144' From " & TableName & _
-                " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & ReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit" & _
-                " Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '144' From " & TableName & _
+                " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & ReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate" & _
+                " Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Connect.RunSql(strQuery)
             Else
                 strQuery = "Insert INTO TDS_TDSSummary " & _
                 " (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, DudecteePAN, DudecteeName,'Q4',ReturnType,SectionCode as SCode,DateOfCredit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxDeducted) as TDSDeducted, '144' From " & TableName & _
-                " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & ReturnType & "' And ifnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit" & _
-                " Order By AssesseeNo, DudecteePAN, DudecteeName,ReturnType,SectionCode,DateOfCredit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '144' From " & TableName & _
+                " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & ReturnType & "' And ifnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate" & _
+                " Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Connect.RunSql(strQuery)
             End If
 
@@ -468,11 +467,11 @@ Partial Public Class frmETDSReport
 
         ReturnType = ""
 
-        ' Form 143 is a collection return. PartyPAN and PartyName fill the payee columns,
-        ' CollectionCode is stored as SectionCode, and DateOfDebit as PaymentDate.
-        ' TotalTaxCollected goes into TotalTDSDeducted, so collected tax is grouped and
+        ' Form 143 is a collection return. PAN and DeducteeName fill the payee columns,
+        ' TDSSection is stored as SectionCode.
+        ' TotalTDS goes into TotalTDSDeducted, so collected tax is grouped and
         ' subtotalled by collection code in the same columns as deducted tax.
-        TableName = "TDS_Form143_27EQTCS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
+        TableName = "TDSForm143_NonSalaryTCSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(7, 2).Value = True Then
             ReturnType = "Revised"
         ElseIf sprStatus_Sheet1.Cells(6, 2).Value = True Then
@@ -485,18 +484,18 @@ Partial Public Class frmETDSReport
             If blnIsMySql = False Then
                 strQuery = "Insert INTO TDS_TDSSummary " & _
                 " (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, PartyPAN, PartyName,'Q1',ReturnType,CollectionCode as SCode, DateOfDebit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '143' From " & TableName & _
-                " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & ReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit" & _
-                " Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '143' From " & TableName & _
+                " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And ReturnType='" & ReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate" & _
+                " Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Connect.RunSql(strQuery)
             Else
                 strQuery = "Insert INTO TDS_TDSSummary " & _
                 " (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, PartyPAN, PartyName,'Q1',ReturnType,CollectionCode as SCode, DateOfDebit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '143' From " & TableName & _
-                " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & ReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit" & _
-                " Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q1',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '143' From " & TableName & _
+                " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q1' And ReturnType='" & ReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate" & _
+                " Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Connect.RunSql(strQuery)
             End If
 
@@ -504,7 +503,7 @@ Partial Public Class frmETDSReport
 
         ReturnType = ""
 
-        TableName = "TDS_Form143_27EQTCS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
+        TableName = "TDSForm143_NonSalaryTCSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(7, 3).Value = True Then
             ReturnType = "Revised"
         ElseIf sprStatus_Sheet1.Cells(6, 3).Value = True Then
@@ -516,18 +515,18 @@ Partial Public Class frmETDSReport
             If blnIsMySql = False Then
                 strQuery = "Insert INTO TDS_TDSSummary " & _
                 " (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, PartyPAN, PartyName,'Q2',ReturnType,CollectionCode as SCode,DateOfDebit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '143' From " & TableName & _
-                " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & ReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit" & _
-                " Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '143' From " & TableName & _
+                " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & ReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate" & _
+                " Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Connect.RunSql(strQuery)
             Else
                 strQuery = "Insert INTO TDS_TDSSummary " & _
                 " (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, PartyPAN, PartyName,'Q2',ReturnType,CollectionCode as SCode,DateOfDebit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '143' From " & TableName & _
-                " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & ReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit" & _
-                " Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q2',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '143' From " & TableName & _
+                " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q2' And ReturnType='" & ReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate" & _
+                " Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Connect.RunSql(strQuery)
             End If
 
@@ -535,7 +534,7 @@ Partial Public Class frmETDSReport
 
         ReturnType = ""
 
-        TableName = "TDS_Form143_27EQTCS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
+        TableName = "TDSForm143_NonSalaryTCSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(7, 4).Value = True Then
             ReturnType = "Revised"
         ElseIf sprStatus_Sheet1.Cells(6, 4).Value = True Then
@@ -547,18 +546,18 @@ Partial Public Class frmETDSReport
             If blnIsMySql = False Then
                 strQuery = "Insert INTO TDS_TDSSummary " & _
                 " (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, PartyPAN, PartyName,'Q3',ReturnType,CollectionCode as SCode,DateOfDebit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '143' From " & TableName & _
-                " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & ReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit" & _
-                " Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '143' From " & TableName & _
+                " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & ReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate" & _
+                " Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Connect.RunSql(strQuery)
             Else
                 strQuery = "Insert INTO TDS_TDSSummary " & _
                 " (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, PartyPAN, PartyName,'Q3',ReturnType,CollectionCode as SCode,DateOfDebit, Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '143' From " & TableName & _
-                " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & ReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit" & _
-                " Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q3',ReturnType,TDSSection as SCode,PaymentDate, Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '143' From " & TableName & _
+                " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q3' And ReturnType='" & ReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate" & _
+                " Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Connect.RunSql(strQuery)
             End If
 
@@ -566,7 +565,7 @@ Partial Public Class frmETDSReport
 
         ReturnType = ""
 
-        TableName = "TDS_Form143_27EQTCS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
+        TableName = "TDSForm143_NonSalaryTCSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If sprStatus_Sheet1.Cells(7, 5).Value = True Then
             ReturnType = "Revised"
         ElseIf sprStatus_Sheet1.Cells(6, 5).Value = True Then
@@ -578,18 +577,18 @@ Partial Public Class frmETDSReport
             If blnIsMySql = False Then
                 strQuery = "Insert INTO TDS_TDSSummary " & _
                 " (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, PartyPAN, PartyName,'Q4',ReturnType,CollectionCode as SCode, DateOfDebit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '143' From " & TableName & _
-                " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & ReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit" & _
-                " Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '143' From " & TableName & _
+                " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & ReturnType & "' And Isnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate" & _
+                " Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Connect.RunSql(strQuery)
             Else
                 strQuery = "Insert INTO TDS_TDSSummary " & _
                 " (AssesseeNo,PAN,DeducteeName,Quarter,ReturnType,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,FormNo)  " & _
-                " Select AssesseeNo, PartyPAN, PartyName,'Q4',ReturnType,CollectionCode as SCode, DateOfDebit,Sum(AmountOfPayment) as PaymentMade, Sum(TotalTaxCollected) as TDSDeducted, '143' From " & TableName & _
-                " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & ReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
-                "  Group By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit" & _
-                " Order By AssesseeNo, PartyPAN, PartyName,ReturnType,CollectionCode,DateOfDebit"
+                " Select AssesseeNo, PAN, DeducteeName,'Q4',ReturnType,TDSSection as SCode, PaymentDate,Sum(AmountPaid) as PaymentMade, Sum(TotalTDS) as TDSDeducted, '143' From " & TableName & _
+                " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter='Q4' And ReturnType='" & ReturnType & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
+                "  Group By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate" & _
+                " Order By AssesseeNo, PAN, DeducteeName,ReturnType,TDSSection,PaymentDate"
                 Connect.RunSql(strQuery)
             End If
 

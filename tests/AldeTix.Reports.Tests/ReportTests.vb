@@ -39,6 +39,42 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub TDSSummariesShowTheReturnSavedThroughForm140()
+        Dim no = Deductor.Selected()
+        Returns.Clear(no)
+        ' Two rows of one deductee saved through the return; the client list then ticks the
+        ' quarter, which the report's status grid takes.
+        Returns.Form140(50000, 25000)
+        Deductor.CloseChildren()
+        Dim tick = Ui.Run(Function()
+                              Dim list = DefaultForm("frmAssesseeIndex")
+                              Click(Ctl(Of ListView)(list, "lstList"))
+                              Ctl(Of ComboBox)(list, "cboFY").Text = FY
+                              Return Ctl(Of Label)(list, "lbl26Q1").Text
+                          End Function)
+        Assert.Equal("ü", tick)
+        Ui.Messages.Clear()
+        Try
+            Menu("ReportsToolStripMenuItem")
+            Dim rows = Ui.Run(Function()
+                                  Dim f = DefaultForm("frmETDSReport")
+                                  Ctl(Of RadioButton)(f, "radTDSSummaryReport").Checked = True
+                                  Ctl(Of Button)(f, "btnGenerateTDSSummaryReport").PerformClick()
+                                  Dim summary = Field(Of SheetView)(f, "sprReport_Sheet1")
+                                  Ctl(Of Button)(f, "btnGenerateSectionWiseSummaryReport").PerformClick()
+                                  Dim sections = Field(Of SheetView)(f, "sprSectionWiseReport_Sheet1")
+                                  Return {Texts(summary, 0), Texts(summary, 1), Texts(sections, 0)}
+                              End Function)
+            Assert.True("AAAPS1234S" = rows(0)(0), String.Join(" | ", Ui.Messages) & " | " & String.Join("|", rows(0)))
+            Assert.Equal({"SUPPLIER ONE", "140", "Q1", "Original", "94C"}, rows(0).Skip(1).Take(5))
+            Assert.Equal({"Total", "75000", "1500"}, {rows(1)(2), CStr(Val(rows(1)(7))), CStr(Val(rows(1)(8)))})
+            Assert.True(String.Join("|", rows(2)).Contains("94C"), String.Join("|", rows(2)))
+        Finally
+            Deductor.CloseChildren()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TDSReportFor3CDListsTheFurnishedReturnWithItsDueDate()
         Dim no = Deductor.Selected()
         SaveReturnRow(no)
