@@ -497,7 +497,7 @@ Errhand:
             ' Every mode except 24Q uses the computation routine. The manual mode disables this
             ' button in its own handler.
             If rad24Q.Checked = True Then
-                GenerateCertificateFrom24Q()
+                If GenerateCertificateFrom24Q() = False Then Exit Sub
             Else
                 GenerateCertificateFromComputation()
             End If

@@ -1,7 +1,7 @@
 Partial Public Class frmForm130_16
     Inherits System.Windows.Forms.Form
 
-    Private Sub GenerateCertificateFrom24Q()
+    Private Function GenerateCertificateFrom24Q() As Boolean
         Dim tblTable As String
         Dim strSql As String
         Dim lngPayCount As Long
@@ -10,10 +10,10 @@ Partial Public Class frmForm130_16
         Dim blnRevised As Boolean
         Dim strCertificateSuffix As String
 
-        tblTable = "TDS_Form24QSalaryNew_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
+        tblTable = "TDS_AnnualSalaryTDSTransactionNew_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If CheckTableExist(tblTable) = False Then
             MsgBox("Form 24Q - Quarter-4- Salary Annexure not present for the selected AY. Certificate can not be generated")
-            Exit Sub
+            Exit Function
         End If
 
         strCertificateSuffix = ""
@@ -139,13 +139,13 @@ Partial Public Class frmForm130_16
             rowTraces.Item("CertificateNo") = strCertificateNo
 
             strNameOfDepositer = IIf(IsDBNull(rowTraces_26Q.Item("EmployeeName")) = True, "", rowTraces_26Q.Item("EmployeeName")).ToString.Trim
-            If IsDate(IIf(IsDBNull(rowTraces_26Q.Item("DateFrom")) = True, "", rowTraces_26Q.Item("DateFrom")).ToString.Trim) = True Then
-                rowTraces.Item("PeriodFrom") = CDate(IIf(IsDBNull(rowTraces_26Q.Item("DateFrom")) = True, "", rowTraces_26Q.Item("DateFrom")).ToString.Trim).ToString("dd-MMM-yyyy")
+            If IsDate(IIf(IsDBNull(rowTraces_26Q.Item("PeriodFrom")) = True, "", rowTraces_26Q.Item("PeriodFrom")).ToString.Trim) = True Then
+                rowTraces.Item("PeriodFrom") = CDate(IIf(IsDBNull(rowTraces_26Q.Item("PeriodFrom")) = True, "", rowTraces_26Q.Item("PeriodFrom")).ToString.Trim).ToString("dd-MMM-yyyy")
             Else
                 rowTraces.Item("PeriodFrom") = CDate(mskPeriodFrom.Text).ToString("dd-MMM-yyyy")
             End If
-            If IsDate(IIf(IsDBNull(rowTraces_26Q.Item("DateTo")) = True, "", rowTraces_26Q.Item("DateTo")).ToString.Trim) = True Then
-                rowTraces.Item("PeriodTo") = CDate(IIf(IsDBNull(rowTraces_26Q.Item("DateTo")) = True, "", rowTraces_26Q.Item("DateTo")).ToString.Trim).ToString("dd-MMM-yyyy")
+            If IsDate(IIf(IsDBNull(rowTraces_26Q.Item("PeriodTo")) = True, "", rowTraces_26Q.Item("PeriodTo")).ToString.Trim) = True Then
+                rowTraces.Item("PeriodTo") = CDate(IIf(IsDBNull(rowTraces_26Q.Item("PeriodTo")) = True, "", rowTraces_26Q.Item("PeriodTo")).ToString.Trim).ToString("dd-MMM-yyyy")
             Else
                 rowTraces.Item("PeriodTo") = CDate(mskPeriodTo.Text).ToString("dd-MMM-yyyy")
             End If
@@ -215,7 +215,7 @@ Partial Public Class frmForm130_16
             Import16PARTBNew(strDeducteePAN, strNameOfDepositer, strCertificateNo, dblAmount)
         Next
         UpdateDataSet(strSqlTraces, tblTraces)
-
-    End Sub
+        Return True
+    End Function
 
 End Class

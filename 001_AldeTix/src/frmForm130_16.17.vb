@@ -29,30 +29,30 @@ Partial Public Class frmForm130_16
         Else
             blnRev = False
         End If
-        strChallantable = "TDS_Form24QChallan_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
-        strQuarter = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
+        strChallantable = "TDS_ComputationChallan"
+        strQuarter = "TDSForm138_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
 
         If CheckTableExist(strQuarter) Then
             If UCase(Trim(strPAN)) = "PANAPPLIED" Or UCase(Trim(strPAN)) = "PANNOTAVBL" Or UCase(Trim(strPAN)) = "PANINVALID" Or UCase(Trim(strPAN)) = "" Then
                 If blnIsMySql = False Then
-                    strSql = "Select A.ChallanNo as CNO ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDSDeposited) as TotalTaxDeposited " &
+                    strSql = "Select A.TagedChallanID as CNO ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDS) as TotalTaxDeposited " &
                         " From " & strQuarter & " A Left Join " &
-                        " (Select AssesseeNo, ReturnType, SrNo, BSRCode, DateOfDeposit, ChallanNo " &
+                        " (Select AssesseeNo, ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo " &
                         " From " & strChallantable & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' " &
-                        "  AND ( Upper(Left(Isnull(Mode,''),1)) = 'C' or Mode IS NULL Or Upper(Mode) = '' )) B " &
-                        " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType  And A.ChallanNo = B.SrNo" &
-                        " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' And Isnull(A.UpdationMode,'') Not IN ('Delete') " &
-                        " And LTRIM(RTRIM(EmployeeName)) = '" & Replace(strEmployeeName, "'", "''") & "'  Group By A.ChallanNo ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo "
+                        "  AND ( Upper(Left(Isnull(ModeOfDeposite,''),1)) = 'C' or ModeOfDeposite IS NULL Or Upper(ModeOfDeposite) = '' )) B " &
+                        " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType  And A.TagedChallanID = B.ChallanID" &
+                        " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter='Q1' And A.ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' And Isnull(A.UpdationMode,'') Not IN ('Delete') " &
+                        " And LTRIM(RTRIM(EmployeeName)) = '" & Replace(strEmployeeName, "'", "''") & "'  Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo "
                 Else
 
-                    strSql = "Select A.ChallanNo as CNO ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDSDeposited) as TotalTaxDeposited " &
+                    strSql = "Select A.TagedChallanID as CNO ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDS) as TotalTaxDeposited " &
                                                " From " & strQuarter & " A Left Join " &
-                                               " (Select AssesseeNo, ReturnType, SrNo, BSRCode, DateOfDeposit, ChallanNo " &
+                                               " (Select AssesseeNo, ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo " &
                                                " From " & strChallantable & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' " &
-                                               "  AND ( Upper(Left(Ifnull(Mode,''),1)) = 'C' or Mode IS NULL Or Upper(Mode) = '' )) B " &
-                                               " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType  And A.ChallanNo = B.SrNo" &
-                                               " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' And Ifnull(A.UpdationMode,'') Not IN ('Delete') " &
-                                               " And LTRIM(RTRIM(EmployeeName)) = '" & Replace(strEmployeeName, "'", "''") & "'  Group By A.ChallanNo ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo "
+                                               "  AND ( Upper(Left(Ifnull(ModeOfDeposite,''),1)) = 'C' or ModeOfDeposite IS NULL Or Upper(ModeOfDeposite) = '' )) B " &
+                                               " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType  And A.TagedChallanID = B.ChallanID" &
+                                               " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter='Q1' And A.ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' And Ifnull(A.UpdationMode,'') Not IN ('Delete') " &
+                                               " And LTRIM(RTRIM(EmployeeName)) = '" & Replace(strEmployeeName, "'", "''") & "'  Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo "
 
 
                 End If
@@ -62,24 +62,24 @@ Partial Public Class frmForm130_16
                 If blnIsMySql = False Then
 
 
-                    strSql = "Select A.ChallanNo as CNO ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDSDeposited) as TotalTaxDeposited " &
+                    strSql = "Select A.TagedChallanID as CNO ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDS) as TotalTaxDeposited " &
                         " From " & strQuarter & " A Left Join " &
-                        " (Select AssesseeNo, ReturnType, SrNo, BSRCode, DateOfDeposit, ChallanNo " &
+                        " (Select AssesseeNo, ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo " &
                         " From " & strChallantable & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' " &
-                        "  AND ( Upper(Left(Isnull(Mode,''),1)) = 'C' or Mode IS NULL Or Upper(Mode) = '' )) B " &
-                        " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType  And A.ChallanNo = B.SrNo" &
-                        " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' And Isnull(A.UpdationMode,'') Not IN ('Delete') " &
-                        " And LTRIM(RTRIM(PAN)) = '" & Replace(strPAN, "'", "''") & "'  Group By A.ChallanNo ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo "
+                        "  AND ( Upper(Left(Isnull(ModeOfDeposite,''),1)) = 'C' or ModeOfDeposite IS NULL Or Upper(ModeOfDeposite) = '' )) B " &
+                        " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType  And A.TagedChallanID = B.ChallanID" &
+                        " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter='Q1' And A.ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' And Isnull(A.UpdationMode,'') Not IN ('Delete') " &
+                        " And LTRIM(RTRIM(PAN)) = '" & Replace(strPAN, "'", "''") & "'  Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo "
 
                 Else
-                    strSql = "Select A.ChallanNo as CNO ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDSDeposited) as TotalTaxDeposited " &
+                    strSql = "Select A.TagedChallanID as CNO ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDS) as TotalTaxDeposited " &
                         " From " & strQuarter & " A Left Join " &
-                        " (Select AssesseeNo, ReturnType, SrNo, BSRCode, DateOfDeposit, ChallanNo " &
+                        " (Select AssesseeNo, ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo " &
                         " From " & strChallantable & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' " &
-                        "  AND ( Upper(Left(Ifnull(Mode,''),1)) = 'C' or Mode IS NULL Or Upper(Mode) = '' )) B " &
-                        " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType  And A.ChallanNo = B.SrNo" &
-                        " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' And Ifnull(A.UpdationMode,'') Not IN ('Delete') " &
-                        " And LTRIM(RTRIM(PAN)) = '" & Replace(strPAN, "'", "''") & "'  Group By A.ChallanNo ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo "
+                        "  AND ( Upper(Left(Ifnull(ModeOfDeposite,''),1)) = 'C' or ModeOfDeposite IS NULL Or Upper(ModeOfDeposite) = '' )) B " &
+                        " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType  And A.TagedChallanID = B.ChallanID" &
+                        " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter='Q1' And A.ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' And Ifnull(A.UpdationMode,'') Not IN ('Delete') " &
+                        " And LTRIM(RTRIM(PAN)) = '" & Replace(strPAN, "'", "''") & "'  Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo "
                 End If
 
 
@@ -138,53 +138,53 @@ Partial Public Class frmForm130_16
             blnRev = False
         End If
 
-        strChallantable = "TDS_Form24QChallan_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
-        strQuarter = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
+        strChallantable = "TDS_ComputationChallan"
+        strQuarter = "TDSForm138_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
 
         If CheckTableExist(strQuarter) Then
             If UCase(Trim(strPAN)) = "PANAPPLIED" Or UCase(Trim(strPAN)) = "PANNOTAVBL" Or UCase(Trim(strPAN)) = "PANINVALID" Or UCase(Trim(strPAN)) = "" Then
 
                 If blnIsMySql = False Then
-                    strSql = "Select A.ChallanNo as CNO ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDSDeposited) as TotalTaxDeposited " &
+                    strSql = "Select A.TagedChallanID as CNO ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDS) as TotalTaxDeposited " &
                         " From " & strQuarter & " A Left Join " &
-                        " (Select AssesseeNo, ReturnType, SrNo, BSRCode, DateOfDeposit, ChallanNo " &
+                        " (Select AssesseeNo, ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo " &
                         " From " & strChallantable & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' " &
-                        "  AND ( Upper(Left(Isnull(Mode,''),1)) = 'C' or Mode IS NULL Or Upper(Mode) = '' )) B " &
-                        " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType  And A.ChallanNo = B.SrNo" &
-                        " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' And Isnull(A.UpdationMode,'') Not IN ('Delete') " &
-                        " And LTRIM(RTRIM(EmployeeName)) = '" & Replace(strEmployeeName, "'", "''") & "'  Group By A.ChallanNo ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo "
+                        "  AND ( Upper(Left(Isnull(ModeOfDeposite,''),1)) = 'C' or ModeOfDeposite IS NULL Or Upper(ModeOfDeposite) = '' )) B " &
+                        " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType  And A.TagedChallanID = B.ChallanID" &
+                        " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter='Q2' And A.ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' And Isnull(A.UpdationMode,'') Not IN ('Delete') " &
+                        " And LTRIM(RTRIM(EmployeeName)) = '" & Replace(strEmployeeName, "'", "''") & "'  Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo "
 
                 Else
-                    strSql = "Select A.ChallanNo as CNO ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDSDeposited) as TotalTaxDeposited " &
+                    strSql = "Select A.TagedChallanID as CNO ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDS) as TotalTaxDeposited " &
                                                " From " & strQuarter & " A Left Join " &
-                                               " (Select AssesseeNo, ReturnType, SrNo, BSRCode, DateOfDeposit, ChallanNo " &
+                                               " (Select AssesseeNo, ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo " &
                                                " From " & strChallantable & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' " &
-                                               "  AND ( Upper(Left(Ifnull(Mode,''),1)) = 'C' or Mode IS NULL Or Upper(Mode) = '' )) B " &
-                                               " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType  And A.ChallanNo = B.SrNo" &
-                                               " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' And Ifnull(A.UpdationMode,'') Not IN ('Delete') " &
-                                               " And LTRIM(RTRIM(EmployeeName)) = '" & Replace(strEmployeeName, "'", "''") & "'  Group By A.ChallanNo ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo "
+                                               "  AND ( Upper(Left(Ifnull(ModeOfDeposite,''),1)) = 'C' or ModeOfDeposite IS NULL Or Upper(ModeOfDeposite) = '' )) B " &
+                                               " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType  And A.TagedChallanID = B.ChallanID" &
+                                               " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter='Q2' And A.ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' And Ifnull(A.UpdationMode,'') Not IN ('Delete') " &
+                                               " And LTRIM(RTRIM(EmployeeName)) = '" & Replace(strEmployeeName, "'", "''") & "'  Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo "
 
                 End If
 
             Else
                 If blnIsMySql = False Then
-                    strSql = "Select A.ChallanNo as CNO ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDSDeposited) as TotalTaxDeposited " &
+                    strSql = "Select A.TagedChallanID as CNO ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDS) as TotalTaxDeposited " &
                         " From " & strQuarter & " A Left Join " &
-                        " (Select AssesseeNo, ReturnType, SrNo, BSRCode, DateOfDeposit, ChallanNo " &
+                        " (Select AssesseeNo, ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo " &
                         " From " & strChallantable & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' " &
-                        "  AND ( Upper(Left(Isnull(Mode,''),1)) = 'C' or Mode IS NULL Or Upper(Mode) = '' )) B " &
-                        " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType  And A.ChallanNo = B.SrNo" &
-                        " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' And Isnull(A.UpdationMode,'') Not IN ('Delete') " &
-                        " And LTRIM(RTRIM(PAN)) = '" & Replace(strPAN, "'", "''") & "'  Group By A.ChallanNo ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo "
+                        "  AND ( Upper(Left(Isnull(ModeOfDeposite,''),1)) = 'C' or ModeOfDeposite IS NULL Or Upper(ModeOfDeposite) = '' )) B " &
+                        " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType  And A.TagedChallanID = B.ChallanID" &
+                        " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter='Q2' And A.ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' And Isnull(A.UpdationMode,'') Not IN ('Delete') " &
+                        " And LTRIM(RTRIM(PAN)) = '" & Replace(strPAN, "'", "''") & "'  Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo "
                 Else
-                    strSql = "Select A.ChallanNo as CNO ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDSDeposited) as TotalTaxDeposited " &
+                    strSql = "Select A.TagedChallanID as CNO ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDS) as TotalTaxDeposited " &
                         " From " & strQuarter & " A Left Join " &
-                        " (Select AssesseeNo, ReturnType, SrNo, BSRCode, DateOfDeposit, ChallanNo " &
+                        " (Select AssesseeNo, ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo " &
                         " From " & strChallantable & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' " &
-                        "  AND ( Upper(Left(Ifnull(Mode,''),1)) = 'C' or Mode IS NULL Or Upper(Mode) = '' )) B " &
-                        " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType  And A.ChallanNo = B.SrNo" &
-                        " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' And Ifnull(A.UpdationMode,'') Not IN ('Delete') " &
-                        " And LTRIM(RTRIM(PAN)) = '" & Replace(strPAN, "'", "''") & "'  Group By A.ChallanNo ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo "
+                        "  AND ( Upper(Left(Ifnull(ModeOfDeposite,''),1)) = 'C' or ModeOfDeposite IS NULL Or Upper(ModeOfDeposite) = '' )) B " &
+                        " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType  And A.TagedChallanID = B.ChallanID" &
+                        " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter='Q2' And A.ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' And Ifnull(A.UpdationMode,'') Not IN ('Delete') " &
+                        " And LTRIM(RTRIM(PAN)) = '" & Replace(strPAN, "'", "''") & "'  Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo "
 
                 End If
 
@@ -237,53 +237,53 @@ Partial Public Class frmForm130_16
         Else
             blnRev = False
         End If
-        strChallantable = "TDS_Form24QChallan_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
-        strQuarter = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
+        strChallantable = "TDS_ComputationChallan"
+        strQuarter = "TDSForm138_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
 
         If CheckTableExist(strQuarter) Then
             If UCase(Trim(strPAN)) = "PANAPPLIED" Or UCase(Trim(strPAN)) = "PANNOTAVBL" Or UCase(Trim(strPAN)) = "PANINVALID" Or UCase(Trim(strPAN)) = "" Then
                 If blnIsMySql = False Then
-                    strSql = "Select A.ChallanNo as CNO ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDSDeposited) as TotalTaxDeposited " &
+                    strSql = "Select A.TagedChallanID as CNO ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDS) as TotalTaxDeposited " &
                         " From " & strQuarter & " A Left Join " &
-                        " (Select AssesseeNo, ReturnType, SrNo, BSRCode, DateOfDeposit, ChallanNo " &
+                        " (Select AssesseeNo, ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo " &
                         " From " & strChallantable & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' " &
-                        "  AND ( Upper(Left(Isnull(Mode,''),1)) = 'C' or Mode IS NULL Or Upper(Mode) = '' )) B " &
-                        " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType  And A.ChallanNo = B.SrNo" &
-                        " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' And Isnull(A.UpdationMode,'') Not IN ('Delete') " &
-                        " And LTRIM(RTRIM(EmployeeName)) = '" & Replace(strEmployeeName, "'", "''") & "'  Group By A.ChallanNo ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo "
+                        "  AND ( Upper(Left(Isnull(ModeOfDeposite,''),1)) = 'C' or ModeOfDeposite IS NULL Or Upper(ModeOfDeposite) = '' )) B " &
+                        " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType  And A.TagedChallanID = B.ChallanID" &
+                        " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter='Q3' And A.ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' And Isnull(A.UpdationMode,'') Not IN ('Delete') " &
+                        " And LTRIM(RTRIM(EmployeeName)) = '" & Replace(strEmployeeName, "'", "''") & "'  Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo "
 
                 Else
-                    strSql = "Select A.ChallanNo as CNO ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDSDeposited) as TotalTaxDeposited " &
+                    strSql = "Select A.TagedChallanID as CNO ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDS) as TotalTaxDeposited " &
                                                " From " & strQuarter & " A Left Join " &
-                                               " (Select AssesseeNo, ReturnType, SrNo, BSRCode, DateOfDeposit, ChallanNo " &
+                                               " (Select AssesseeNo, ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo " &
                                                " From " & strChallantable & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' " &
-                                               "  AND ( Upper(Left(Ifnull(Mode,''),1)) = 'C' or Mode IS NULL Or Upper(Mode) = '' )) B " &
-                                               " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType  And A.ChallanNo = B.SrNo" &
-                                               " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' And Ifnull(A.UpdationMode,'') Not IN ('Delete') " &
-                                               " And LTRIM(RTRIM(EmployeeName)) = '" & Replace(strEmployeeName, "'", "''") & "'  Group By A.ChallanNo ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo "
+                                               "  AND ( Upper(Left(Ifnull(ModeOfDeposite,''),1)) = 'C' or ModeOfDeposite IS NULL Or Upper(ModeOfDeposite) = '' )) B " &
+                                               " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType  And A.TagedChallanID = B.ChallanID" &
+                                               " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter='Q3' And A.ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' And Ifnull(A.UpdationMode,'') Not IN ('Delete') " &
+                                               " And LTRIM(RTRIM(EmployeeName)) = '" & Replace(strEmployeeName, "'", "''") & "'  Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo "
 
                 End If
 
             Else
                 If blnIsMySql = False Then
-                    strSql = "Select A.ChallanNo as CNO ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDSDeposited) as TotalTaxDeposited " &
+                    strSql = "Select A.TagedChallanID as CNO ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDS) as TotalTaxDeposited " &
                         " From " & strQuarter & " A Left Join " &
-                        " (Select AssesseeNo, ReturnType, SrNo, BSRCode, DateOfDeposit, ChallanNo " &
+                        " (Select AssesseeNo, ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo " &
                         " From " & strChallantable & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' " &
-                        "  AND ( Upper(Left(Isnull(Mode,''),1)) = 'C' or Mode IS NULL Or Upper(Mode) = '' )) B " &
-                        " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType  And A.ChallanNo = B.SrNo" &
-                        " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' And Isnull(A.UpdationMode,'') Not IN ('Delete') " &
-                        " And LTRIM(RTRIM(PAN)) = '" & Replace(strPAN, "'", "''") & "'  Group By A.ChallanNo ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo "
+                        "  AND ( Upper(Left(Isnull(ModeOfDeposite,''),1)) = 'C' or ModeOfDeposite IS NULL Or Upper(ModeOfDeposite) = '' )) B " &
+                        " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType  And A.TagedChallanID = B.ChallanID" &
+                        " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter='Q3' And A.ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' And Isnull(A.UpdationMode,'') Not IN ('Delete') " &
+                        " And LTRIM(RTRIM(PAN)) = '" & Replace(strPAN, "'", "''") & "'  Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo "
 
                 Else
-                    strSql = "Select A.ChallanNo as CNO ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDSDeposited) as TotalTaxDeposited " &
+                    strSql = "Select A.TagedChallanID as CNO ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDS) as TotalTaxDeposited " &
                         " From " & strQuarter & " A Left Join " &
-                        " (Select AssesseeNo, ReturnType, SrNo, BSRCode, DateOfDeposit, ChallanNo " &
+                        " (Select AssesseeNo, ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo " &
                         " From " & strChallantable & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' " &
-                        "  AND ( Upper(Left(Ifnull(Mode,''),1)) = 'C' or Mode IS NULL Or Upper(Mode) = '' )) B " &
-                        " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType  And A.ChallanNo = B.SrNo" &
-                        " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' And Ifnull(A.UpdationMode,'') Not IN ('Delete') " &
-                        " And LTRIM(RTRIM(PAN)) = '" & Replace(strPAN, "'", "''") & "'  Group By A.ChallanNo ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo "
+                        "  AND ( Upper(Left(Ifnull(ModeOfDeposite,''),1)) = 'C' or ModeOfDeposite IS NULL Or Upper(ModeOfDeposite) = '' )) B " &
+                        " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType  And A.TagedChallanID = B.ChallanID" &
+                        " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter='Q3' And A.ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' And Ifnull(A.UpdationMode,'') Not IN ('Delete') " &
+                        " And LTRIM(RTRIM(PAN)) = '" & Replace(strPAN, "'", "''") & "'  Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo "
                 End If
 
             End If
@@ -335,52 +335,52 @@ Partial Public Class frmForm130_16
         Else
             blnRev = False
         End If
-        strChallantable = "TDS_Form24QChallan_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
-        strQuarter = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
+        strChallantable = "TDS_ComputationChallan"
+        strQuarter = "TDSForm138_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
 
         If CheckTableExist(strQuarter) Then
             If UCase(Trim(strPAN)) = "PANAPPLIED" Or UCase(Trim(strPAN)) = "PANNOTAVBL" Or UCase(Trim(strPAN)) = "PANINVALID" Or UCase(Trim(strPAN)) = "" Then
                 If blnIsMySql = False Then
-                    strSql = "Select A.ChallanNo as CNO ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDSDeposited) as TotalTaxDeposited " &
+                    strSql = "Select A.TagedChallanID as CNO ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDS) as TotalTaxDeposited " &
                         " From " & strQuarter & " A Left Join " &
-                        " (Select AssesseeNo, ReturnType, SrNo, BSRCode, DateOfDeposit, ChallanNo " &
+                        " (Select AssesseeNo, ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo " &
                         " From " & strChallantable & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' " &
-                        "  AND ( Upper(Left(Isnull(Mode,''),1)) = 'C' or Mode IS NULL Or Upper(Mode) = '' )) B " &
-                        " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType  And A.ChallanNo = B.SrNo" &
-                        " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' And Isnull(A.UpdationMode,'') Not IN ('Delete') " &
-                        " And LTRIM(RTRIM(EmployeeName)) = '" & Replace(strEmployeeName, "'", "''") & "'  Group By A.ChallanNo ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo "
+                        "  AND ( Upper(Left(Isnull(ModeOfDeposite,''),1)) = 'C' or ModeOfDeposite IS NULL Or Upper(ModeOfDeposite) = '' )) B " &
+                        " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType  And A.TagedChallanID = B.ChallanID" &
+                        " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter='Q4' And A.ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' And Isnull(A.UpdationMode,'') Not IN ('Delete') " &
+                        " And LTRIM(RTRIM(EmployeeName)) = '" & Replace(strEmployeeName, "'", "''") & "'  Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo "
                 Else
-                    strSql = "Select A.ChallanNo as CNO ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDSDeposited) as TotalTaxDeposited " &
+                    strSql = "Select A.TagedChallanID as CNO ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDS) as TotalTaxDeposited " &
                                                " From " & strQuarter & " A Left Join " &
-                                               " (Select AssesseeNo, ReturnType, SrNo, BSRCode, DateOfDeposit, ChallanNo " &
+                                               " (Select AssesseeNo, ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo " &
                                                " From " & strChallantable & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' " &
-                                               "  AND ( Upper(Left(Ifnull(Mode,''),1)) = 'C' or Mode IS NULL Or Upper(Mode) = '' )) B " &
-                                               " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType  And A.ChallanNo = B.SrNo" &
-                                               " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' And Ifnull(A.UpdationMode,'') Not IN ('Delete') " &
-                                               " And LTRIM(RTRIM(EmployeeName)) = '" & Replace(strEmployeeName, "'", "''") & "'  Group By A.ChallanNo ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo "
+                                               "  AND ( Upper(Left(Ifnull(ModeOfDeposite,''),1)) = 'C' or ModeOfDeposite IS NULL Or Upper(ModeOfDeposite) = '' )) B " &
+                                               " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType  And A.TagedChallanID = B.ChallanID" &
+                                               " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter='Q4' And A.ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' And Ifnull(A.UpdationMode,'') Not IN ('Delete') " &
+                                               " And LTRIM(RTRIM(EmployeeName)) = '" & Replace(strEmployeeName, "'", "''") & "'  Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo "
 
                 End If
 
             Else
                 If blnIsMySql = False Then
-                    strSql = "Select A.ChallanNo as CNO ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDSDeposited) as TotalTaxDeposited " &
+                    strSql = "Select A.TagedChallanID as CNO ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDS) as TotalTaxDeposited " &
                         " From " & strQuarter & " A Left Join " &
-                        " (Select AssesseeNo, ReturnType, SrNo, BSRCode, DateOfDeposit, ChallanNo " &
+                        " (Select AssesseeNo, ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo " &
                         " From " & strChallantable & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' " &
-                        "  AND ( Upper(Left(Isnull(Mode,''),1)) = 'C' or Mode IS NULL Or Upper(Mode) = '' )) B " &
-                        " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType  And A.ChallanNo = B.SrNo" &
-                        " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' And Isnull(A.UpdationMode,'') Not IN ('Delete') " &
-                        " And LTRIM(RTRIM(PAN)) = '" & Replace(strPAN, "'", "''") & "'  Group By A.ChallanNo ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo "
+                        "  AND ( Upper(Left(Isnull(ModeOfDeposite,''),1)) = 'C' or ModeOfDeposite IS NULL Or Upper(ModeOfDeposite) = '' )) B " &
+                        " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType  And A.TagedChallanID = B.ChallanID" &
+                        " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter='Q4' And A.ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' And Isnull(A.UpdationMode,'') Not IN ('Delete') " &
+                        " And LTRIM(RTRIM(PAN)) = '" & Replace(strPAN, "'", "''") & "'  Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo "
 
                 Else
-                    strSql = "Select A.ChallanNo as CNO ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDSDeposited) as TotalTaxDeposited " &
+                    strSql = "Select A.TagedChallanID as CNO ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDS) as TotalTaxDeposited " &
                         " From " & strQuarter & " A Left Join " &
-                        " (Select AssesseeNo, ReturnType, SrNo, BSRCode, DateOfDeposit, ChallanNo " &
+                        " (Select AssesseeNo, ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo " &
                         " From " & strChallantable & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' " &
-                        "  AND ( Upper(Left(Ifnull(Mode,''),1)) = 'C' or Mode IS NULL Or Upper(Mode) = '' )) B " &
-                        " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType  And A.ChallanNo = B.SrNo" &
-                        " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' And Ifnull(A.UpdationMode,'') Not IN ('Delete') " &
-                        " And LTRIM(RTRIM(PAN)) = '" & Replace(strPAN, "'", "''") & "'  Group By A.ChallanNo ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo "
+                        "  AND ( Upper(Left(Ifnull(ModeOfDeposite,''),1)) = 'C' or ModeOfDeposite IS NULL Or Upper(ModeOfDeposite) = '' )) B " &
+                        " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType  And A.TagedChallanID = B.ChallanID" &
+                        " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter='Q4' And A.ReturnType = '" & CStr(IIf(blnRev, "Revised", "Original")) & "' And Ifnull(A.UpdationMode,'') Not IN ('Delete') " &
+                        " And LTRIM(RTRIM(PAN)) = '" & Replace(strPAN, "'", "''") & "'  Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo "
                 End If
 
             End If

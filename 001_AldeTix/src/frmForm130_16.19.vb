@@ -53,9 +53,10 @@ Partial Public Class frmForm130_16
         End If
 
         ' The financial year's hyphen becomes an underscore, so "2023-24" gives
-        ' TDS_Form24QChallan_2023_24_Q1 and TDS_Form24QTDS_2023_24_Q1.
-        strChallanTBl = "TDS_Form24QChallan_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
-        strChallanSQTable = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
+        ' TDSForm138_SalaryTDSTransaction_2023_24, whose rows of the quarter are read; the
+        ' challans are those of TDS_ComputationChallan.
+        strChallanTBl = "TDS_ComputationChallan"
+        strChallanSQTable = "TDSForm138_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         ' Only the deductee table is checked. When it is absent this quarter adds no rows and the
         ' later quarters still run.
         If CheckTableExist(strChallanSQTable) Then
@@ -64,34 +65,34 @@ Partial Public Class frmForm130_16
             ' panapplied " also counts as a placeholder.
             If UCase(Trim(strPAN)) = "PANAPPLIED" Or UCase(Trim(strPAN)) = "PANNOTAVBL" Or UCase(Trim(strPAN)) = "PANINVALID" Or UCase(Trim(strPAN)) = "" Then
                 If blnIsMySql = False Then
-                    ' A holds this quarter's deductee rows, summed per A.ChallanNo, which points
-                    ' at the challan row's SrNo. B holds only the challan rows of the same
-                    ' assessee and return type whose Mode starts with B, in either case. The left
+                    ' A holds this quarter's deductee rows, summed per A.TagedChallanID, which
+                    ' points at the challan's ChallanID. B holds only the challan rows of the same
+                    ' assessee and return type whose ModeOfDeposite starts with B, in either case. The left
                     ' join keeps deductee rows with no matching B row, with null challan fields.
                     ' Rows whose UpdationMode is 'Delete' are left out, and a null UpdationMode
                     ' counts as kept. Example: three rows for challan serial 2 with 1000, 1500 and
                     ' 500 give one row with TotalTaxDeposited 3000.
-                    strSql = "Select A.ChallanNo as ChallanRowNo ,B.BSRCode, B.DateOfDeposit , B.ChallanNo, " & _
-                        "sum(A.TotalTDSDeposited) as TotalTaxDeposited  " & _
-                        "From " & strChallanSQTable & " A Left Join  (Select AssesseeNo, ReturnType, SrNo, BSRCode, DateOfDeposit, ChallanNo" & _
+                    strSql = "Select A.TagedChallanID as ChallanRowNo ,B.BSRCode, B.DateOfDeposit , B.ChallanNo, " & _
+                        "sum(A.TotalTDS) as TotalTaxDeposited  " & _
+                        "From " & strChallanSQTable & " A Left Join  (Select AssesseeNo, ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo" & _
                         " From " & strChallanTBl & "  Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "' " & _
-                        " And Upper( Left(ISNULL(Mode,''),1) ) = 'B' ) B on " & _
-                        "A.AssesseeNo = B.AssesseeNo  And A.ReturnType = B.ReturnType And A.ChallanNo = B.SrNo " & _
-                        "Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "'" & _
-                        " And ISNULL(A.UpdationMode,'') Not IN ('Delete')  And LTRIM(RTRIM(EmployeeName)) = '" & strEmployeeNameSql & "' Group By A.ChallanNo , " & _
+                        " And Upper( Left(ISNULL(ModeOfDeposite,''),1) ) = 'B' ) B on " & _
+                        "A.AssesseeNo = B.AssesseeNo  And A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID " & _
+                        "Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter='Q1' And A.ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "'" & _
+                        " And ISNULL(A.UpdationMode,'') Not IN ('Delete')  And LTRIM(RTRIM(EmployeeName)) = '" & strEmployeeNameSql & "' Group By A.TagedChallanID , " & _
                         " B.BSRCode, B.DateOfDeposit , B.ChallanNo"
                 Else
                     ' The MySQL text differs from the SQL Server text only by IFNULL in place of
                     ' ISNULL. An edit to one must be copied to the other and to the same pair in
                     ' the other three quarters.
-                    strSql = "Select A.ChallanNo as ChallanRowNo ,B.BSRCode, B.DateOfDeposit , B.ChallanNo, " & _
-                        "sum(A.TotalTDSDeposited) as TotalTaxDeposited  " & _
-                        "From " & strChallanSQTable & " A Left Join  (Select AssesseeNo, ReturnType, SrNo, BSRCode, DateOfDeposit, ChallanNo" & _
+                    strSql = "Select A.TagedChallanID as ChallanRowNo ,B.BSRCode, B.DateOfDeposit , B.ChallanNo, " & _
+                        "sum(A.TotalTDS) as TotalTaxDeposited  " & _
+                        "From " & strChallanSQTable & " A Left Join  (Select AssesseeNo, ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo" & _
                         " From " & strChallanTBl & "  Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "' " & _
-                        " And Upper( Left(IfNULL(Mode,''),1) ) = 'B' ) B on " & _
-                        "A.AssesseeNo = B.AssesseeNo  And A.ReturnType = B.ReturnType And A.ChallanNo = B.SrNo " & _
-                        "Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "'" & _
-                        " And IfNULL(A.UpdationMode,'') Not IN ('Delete')  And LTRIM(RTRIM(EmployeeName)) = '" & strEmployeeNameSql & "' Group By A.ChallanNo , " & _
+                        " And Upper( Left(IfNULL(ModeOfDeposite,''),1) ) = 'B' ) B on " & _
+                        "A.AssesseeNo = B.AssesseeNo  And A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID " & _
+                        "Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter='Q1' And A.ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "'" & _
+                        " And IfNULL(A.UpdationMode,'') Not IN ('Delete')  And LTRIM(RTRIM(EmployeeName)) = '" & strEmployeeNameSql & "' Group By A.TagedChallanID , " & _
                         " B.BSRCode, B.DateOfDeposit , B.ChallanNo"
                 End If
 
@@ -99,24 +100,24 @@ Partial Public Class frmForm130_16
                 ' The stored PAN is trimmed but strPAN is compared as passed, so the caller's PAN
                 ' must have no surrounding spaces or no rows match.
                 If blnIsMySql = False Then
-                    strSql = "Select A.ChallanNo as ChallanRowNo ,B.BSRCode, B.DateOfDeposit , B.ChallanNo, " & _
-                        "sum(A.TotalTDSDeposited) as TotalTaxDeposited  " & _
-                        "From " & strChallanSQTable & " A Left Join  (Select AssesseeNo, ReturnType, SrNo, BSRCode, DateOfDeposit, ChallanNo" & _
+                    strSql = "Select A.TagedChallanID as ChallanRowNo ,B.BSRCode, B.DateOfDeposit , B.ChallanNo, " & _
+                        "sum(A.TotalTDS) as TotalTaxDeposited  " & _
+                        "From " & strChallanSQTable & " A Left Join  (Select AssesseeNo, ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo" & _
                         " From " & strChallanTBl & "  Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "' " & _
-                        " And Upper( Left(ISNULL(Mode,''),1) ) = 'B' ) B on " & _
-                        "A.AssesseeNo = B.AssesseeNo  And A.ReturnType = B.ReturnType And A.ChallanNo = B.SrNo " & _
-                        "Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "'" & _
-                        " And ISNULL(A.UpdationMode,'') Not IN ('Delete')  And LTRIM(RTRIM(PAN)) = '" & strPANSql & "' Group By A.ChallanNo , " & _
+                        " And Upper( Left(ISNULL(ModeOfDeposite,''),1) ) = 'B' ) B on " & _
+                        "A.AssesseeNo = B.AssesseeNo  And A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID " & _
+                        "Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter='Q1' And A.ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "'" & _
+                        " And ISNULL(A.UpdationMode,'') Not IN ('Delete')  And LTRIM(RTRIM(PAN)) = '" & strPANSql & "' Group By A.TagedChallanID , " & _
                         " B.BSRCode, B.DateOfDeposit , B.ChallanNo"
                 Else
-                    strSql = "Select A.ChallanNo as ChallanRowNo ,B.BSRCode, B.DateOfDeposit , B.ChallanNo, " & _
-                        "sum(A.TotalTDSDeposited) as TotalTaxDeposited  " & _
-                        "From " & strChallanSQTable & " A Left Join  (Select AssesseeNo, ReturnType, SrNo, BSRCode, DateOfDeposit, ChallanNo" & _
+                    strSql = "Select A.TagedChallanID as ChallanRowNo ,B.BSRCode, B.DateOfDeposit , B.ChallanNo, " & _
+                        "sum(A.TotalTDS) as TotalTaxDeposited  " & _
+                        "From " & strChallanSQTable & " A Left Join  (Select AssesseeNo, ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo" & _
                         " From " & strChallanTBl & "  Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "' " & _
-                        " And Upper( Left(IfNULL(Mode,''),1) ) = 'B' ) B on " & _
-                        "A.AssesseeNo = B.AssesseeNo  And A.ReturnType = B.ReturnType And A.ChallanNo = B.SrNo " & _
-                        "Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "'" & _
-                        " And IfNULL(A.UpdationMode,'') Not IN ('Delete')  And LTRIM(RTRIM(PAN)) = '" & strPANSql & "' Group By A.ChallanNo , " & _
+                        " And Upper( Left(IfNULL(ModeOfDeposite,''),1) ) = 'B' ) B on " & _
+                        "A.AssesseeNo = B.AssesseeNo  And A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID " & _
+                        "Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter='Q1' And A.ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "'" & _
+                        " And IfNULL(A.UpdationMode,'') Not IN ('Delete')  And LTRIM(RTRIM(PAN)) = '" & strPANSql & "' Group By A.TagedChallanID , " & _
                         " B.BSRCode, B.DateOfDeposit , B.ChallanNo"
                 End If
             End If
@@ -200,51 +201,51 @@ Partial Public Class frmForm130_16
         End If
 
         ' Q2 repeats the Q1 steps with the Q2 tables and cboQ2.
-        strChallanTBl = "TDS_Form24QChallan_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
-        strChallanSQTable = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
+        strChallanTBl = "TDS_ComputationChallan"
+        strChallanSQTable = "TDSForm138_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If CheckTableExist(strChallanSQTable) Then
             If UCase(Trim(strPAN)) = "PANAPPLIED" Or UCase(Trim(strPAN)) = "PANNOTAVBL" Or UCase(Trim(strPAN)) = "PANINVALID" Or UCase(Trim(strPAN)) = "" Then
                 If blnIsMySql = False Then
-                    strSql = "Select A.ChallanNo as ChallanRowNo ,B.BSRCode, B.DateOfDeposit , B.ChallanNo, " & _
-                        "sum(A.TotalTDSDeposited) as TotalTaxDeposited  " & _
-                        "From " & strChallanSQTable & " A Left Join  (Select AssesseeNo, ReturnType, SrNo, BSRCode, DateOfDeposit, ChallanNo" & _
+                    strSql = "Select A.TagedChallanID as ChallanRowNo ,B.BSRCode, B.DateOfDeposit , B.ChallanNo, " & _
+                        "sum(A.TotalTDS) as TotalTaxDeposited  " & _
+                        "From " & strChallanSQTable & " A Left Join  (Select AssesseeNo, ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo" & _
                         " From " & strChallanTBl & "  Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "' " & _
-                        " And Upper( Left(ISNULL(Mode,''),1) ) = 'B' ) B on " & _
-                        "A.AssesseeNo = B.AssesseeNo  And A.ReturnType = B.ReturnType And A.ChallanNo = B.SrNo " & _
-                        "Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "'" & _
-                        " And ISNULL(A.UpdationMode,'') Not IN ('Delete')  And LTRIM(RTRIM(EmployeeName)) = '" & strEmployeeNameSql & "' Group By A.ChallanNo , " & _
+                        " And Upper( Left(ISNULL(ModeOfDeposite,''),1) ) = 'B' ) B on " & _
+                        "A.AssesseeNo = B.AssesseeNo  And A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID " & _
+                        "Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter='Q2' And A.ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "'" & _
+                        " And ISNULL(A.UpdationMode,'') Not IN ('Delete')  And LTRIM(RTRIM(EmployeeName)) = '" & strEmployeeNameSql & "' Group By A.TagedChallanID , " & _
                         " B.BSRCode, B.DateOfDeposit , B.ChallanNo"
                 Else
-                    strSql = "Select A.ChallanNo as ChallanRowNo ,B.BSRCode, B.DateOfDeposit , B.ChallanNo, " & _
-                        "sum(A.TotalTDSDeposited) as TotalTaxDeposited  " & _
-                        "From " & strChallanSQTable & " A Left Join  (Select AssesseeNo, ReturnType, SrNo, BSRCode, DateOfDeposit, ChallanNo" & _
+                    strSql = "Select A.TagedChallanID as ChallanRowNo ,B.BSRCode, B.DateOfDeposit , B.ChallanNo, " & _
+                        "sum(A.TotalTDS) as TotalTaxDeposited  " & _
+                        "From " & strChallanSQTable & " A Left Join  (Select AssesseeNo, ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo" & _
                         " From " & strChallanTBl & "  Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "' " & _
-                        " And Upper( Left(IfNULL(Mode,''),1) ) = 'B' ) B on " & _
-                        "A.AssesseeNo = B.AssesseeNo  And A.ReturnType = B.ReturnType And A.ChallanNo = B.SrNo " & _
-                        "Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "'" & _
-                        " And IfNULL(A.UpdationMode,'') Not IN ('Delete')  And LTRIM(RTRIM(EmployeeName)) = '" & strEmployeeNameSql & "' Group By A.ChallanNo , " & _
+                        " And Upper( Left(IfNULL(ModeOfDeposite,''),1) ) = 'B' ) B on " & _
+                        "A.AssesseeNo = B.AssesseeNo  And A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID " & _
+                        "Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter='Q2' And A.ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "'" & _
+                        " And IfNULL(A.UpdationMode,'') Not IN ('Delete')  And LTRIM(RTRIM(EmployeeName)) = '" & strEmployeeNameSql & "' Group By A.TagedChallanID , " & _
                         " B.BSRCode, B.DateOfDeposit , B.ChallanNo"
                 End If
             Else
                 If blnIsMySql = False Then
-                    strSql = "Select A.ChallanNo as ChallanRowNo ,B.BSRCode, B.DateOfDeposit , B.ChallanNo, " & _
-                        "sum(A.TotalTDSDeposited) as TotalTaxDeposited  " & _
-                        "From " & strChallanSQTable & " A Left Join  (Select AssesseeNo, ReturnType, SrNo, BSRCode, DateOfDeposit, ChallanNo" & _
+                    strSql = "Select A.TagedChallanID as ChallanRowNo ,B.BSRCode, B.DateOfDeposit , B.ChallanNo, " & _
+                        "sum(A.TotalTDS) as TotalTaxDeposited  " & _
+                        "From " & strChallanSQTable & " A Left Join  (Select AssesseeNo, ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo" & _
                         " From " & strChallanTBl & "  Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "' " & _
-                        " And Upper( Left(ISNULL(Mode,''),1) ) = 'B' ) B on " & _
-                        "A.AssesseeNo = B.AssesseeNo  And A.ReturnType = B.ReturnType And A.ChallanNo = B.SrNo " & _
-                        "Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "'" & _
-                        " And ISNULL(A.UpdationMode,'') Not IN ('Delete')  And LTRIM(RTRIM(PAN)) = '" & strPANSql & "' Group By A.ChallanNo , " & _
+                        " And Upper( Left(ISNULL(ModeOfDeposite,''),1) ) = 'B' ) B on " & _
+                        "A.AssesseeNo = B.AssesseeNo  And A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID " & _
+                        "Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter='Q2' And A.ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "'" & _
+                        " And ISNULL(A.UpdationMode,'') Not IN ('Delete')  And LTRIM(RTRIM(PAN)) = '" & strPANSql & "' Group By A.TagedChallanID , " & _
                         " B.BSRCode, B.DateOfDeposit , B.ChallanNo"
                 Else
-                    strSql = "Select A.ChallanNo as ChallanRowNo ,B.BSRCode, B.DateOfDeposit , B.ChallanNo, " & _
-                        "sum(A.TotalTDSDeposited) as TotalTaxDeposited  " & _
-                        "From " & strChallanSQTable & " A Left Join  (Select AssesseeNo, ReturnType, SrNo, BSRCode, DateOfDeposit, ChallanNo" & _
+                    strSql = "Select A.TagedChallanID as ChallanRowNo ,B.BSRCode, B.DateOfDeposit , B.ChallanNo, " & _
+                        "sum(A.TotalTDS) as TotalTaxDeposited  " & _
+                        "From " & strChallanSQTable & " A Left Join  (Select AssesseeNo, ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo" & _
                         " From " & strChallanTBl & "  Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "' " & _
-                        " And Upper( Left(IfNULL(Mode,''),1) ) = 'B' ) B on " & _
-                        "A.AssesseeNo = B.AssesseeNo  And A.ReturnType = B.ReturnType And A.ChallanNo = B.SrNo " & _
-                        "Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "'" & _
-                        " And IfNULL(A.UpdationMode,'') Not IN ('Delete')  And LTRIM(RTRIM(PAN)) = '" & strPANSql & "' Group By A.ChallanNo , " & _
+                        " And Upper( Left(IfNULL(ModeOfDeposite,''),1) ) = 'B' ) B on " & _
+                        "A.AssesseeNo = B.AssesseeNo  And A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID " & _
+                        "Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter='Q2' And A.ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "'" & _
+                        " And IfNULL(A.UpdationMode,'') Not IN ('Delete')  And LTRIM(RTRIM(PAN)) = '" & strPANSql & "' Group By A.TagedChallanID , " & _
                         " B.BSRCode, B.DateOfDeposit , B.ChallanNo"
                 End If
             End If
@@ -309,51 +310,51 @@ Partial Public Class frmForm130_16
         End If
 
         ' Q3 repeats the Q1 steps with the Q3 tables and cboQ3.
-        strChallanTBl = "TDS_Form24QChallan_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
-        strChallanSQTable = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
+        strChallanTBl = "TDS_ComputationChallan"
+        strChallanSQTable = "TDSForm138_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If CheckTableExist(strChallanSQTable) Then
             If UCase(Trim(strPAN)) = "PANAPPLIED" Or UCase(Trim(strPAN)) = "PANNOTAVBL" Or UCase(Trim(strPAN)) = "PANINVALID" Or UCase(Trim(strPAN)) = "" Then
                 If blnIsMySql = False Then
-                    strSql = "Select A.ChallanNo as ChallanRowNo ,B.BSRCode, B.DateOfDeposit , B.ChallanNo, " & _
-                        "sum(A.TotalTDSDeposited) as TotalTaxDeposited  " & _
-                        "From " & strChallanSQTable & " A Left Join  (Select AssesseeNo, ReturnType, SrNo, BSRCode, DateOfDeposit, ChallanNo" & _
+                    strSql = "Select A.TagedChallanID as ChallanRowNo ,B.BSRCode, B.DateOfDeposit , B.ChallanNo, " & _
+                        "sum(A.TotalTDS) as TotalTaxDeposited  " & _
+                        "From " & strChallanSQTable & " A Left Join  (Select AssesseeNo, ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo" & _
                         " From " & strChallanTBl & "  Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "' " & _
-                        " And Upper( Left(ISNULL(Mode,''),1) ) = 'B' ) B on " & _
-                        "A.AssesseeNo = B.AssesseeNo  And A.ReturnType = B.ReturnType And A.ChallanNo = B.SrNo " & _
-                        "Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "'" & _
-                        " And ISNULL(A.UpdationMode,'') Not IN ('Delete')  And LTRIM(RTRIM(EmployeeName)) = '" & strEmployeeNameSql & "' Group By A.ChallanNo , " & _
+                        " And Upper( Left(ISNULL(ModeOfDeposite,''),1) ) = 'B' ) B on " & _
+                        "A.AssesseeNo = B.AssesseeNo  And A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID " & _
+                        "Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter='Q3' And A.ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "'" & _
+                        " And ISNULL(A.UpdationMode,'') Not IN ('Delete')  And LTRIM(RTRIM(EmployeeName)) = '" & strEmployeeNameSql & "' Group By A.TagedChallanID , " & _
                         " B.BSRCode, B.DateOfDeposit , B.ChallanNo"
                 Else
-                    strSql = "Select A.ChallanNo as ChallanRowNo ,B.BSRCode, B.DateOfDeposit , B.ChallanNo, " & _
-                        "sum(A.TotalTDSDeposited) as TotalTaxDeposited  " & _
-                        "From " & strChallanSQTable & " A Left Join  (Select AssesseeNo, ReturnType, SrNo, BSRCode, DateOfDeposit, ChallanNo" & _
+                    strSql = "Select A.TagedChallanID as ChallanRowNo ,B.BSRCode, B.DateOfDeposit , B.ChallanNo, " & _
+                        "sum(A.TotalTDS) as TotalTaxDeposited  " & _
+                        "From " & strChallanSQTable & " A Left Join  (Select AssesseeNo, ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo" & _
                         " From " & strChallanTBl & "  Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "' " & _
-                        " And Upper( Left(IFNULL(Mode,''),1) ) = 'B' ) B on " & _
-                        "A.AssesseeNo = B.AssesseeNo  And A.ReturnType = B.ReturnType And A.ChallanNo = B.SrNo " & _
-                        "Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "'" & _
-                        " And IFNULL(A.UpdationMode,'') Not IN ('Delete')  And LTRIM(RTRIM(EmployeeName)) = '" & strEmployeeNameSql & "' Group By A.ChallanNo , " & _
+                        " And Upper( Left(IFNULL(ModeOfDeposite,''),1) ) = 'B' ) B on " & _
+                        "A.AssesseeNo = B.AssesseeNo  And A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID " & _
+                        "Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter='Q3' And A.ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "'" & _
+                        " And IFNULL(A.UpdationMode,'') Not IN ('Delete')  And LTRIM(RTRIM(EmployeeName)) = '" & strEmployeeNameSql & "' Group By A.TagedChallanID , " & _
                         " B.BSRCode, B.DateOfDeposit , B.ChallanNo"
                 End If
             Else
                 If blnIsMySql = False Then
-                    strSql = "Select A.ChallanNo as ChallanRowNo ,B.BSRCode, B.DateOfDeposit , B.ChallanNo, " & _
-                        "sum(A.TotalTDSDeposited) as TotalTaxDeposited  " & _
-                        "From " & strChallanSQTable & " A Left Join  (Select AssesseeNo, ReturnType, SrNo, BSRCode, DateOfDeposit, ChallanNo" & _
+                    strSql = "Select A.TagedChallanID as ChallanRowNo ,B.BSRCode, B.DateOfDeposit , B.ChallanNo, " & _
+                        "sum(A.TotalTDS) as TotalTaxDeposited  " & _
+                        "From " & strChallanSQTable & " A Left Join  (Select AssesseeNo, ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo" & _
                         " From " & strChallanTBl & "  Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "' " & _
-                        " And Upper( Left(ISNULL(Mode,''),1) ) = 'B' ) B on " & _
-                        "A.AssesseeNo = B.AssesseeNo  And A.ReturnType = B.ReturnType And A.ChallanNo = B.SrNo " & _
-                        "Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "'" & _
-                        " And ISNULL(A.UpdationMode,'') Not IN ('Delete')  And LTRIM(RTRIM(PAN)) = '" & strPANSql & "' Group By A.ChallanNo , " & _
+                        " And Upper( Left(ISNULL(ModeOfDeposite,''),1) ) = 'B' ) B on " & _
+                        "A.AssesseeNo = B.AssesseeNo  And A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID " & _
+                        "Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter='Q3' And A.ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "'" & _
+                        " And ISNULL(A.UpdationMode,'') Not IN ('Delete')  And LTRIM(RTRIM(PAN)) = '" & strPANSql & "' Group By A.TagedChallanID , " & _
                         " B.BSRCode, B.DateOfDeposit , B.ChallanNo"
                 Else
-                    strSql = "Select A.ChallanNo as ChallanRowNo ,B.BSRCode, B.DateOfDeposit , B.ChallanNo, " & _
-                        "sum(A.TotalTDSDeposited) as TotalTaxDeposited  " & _
-                        "From " & strChallanSQTable & " A Left Join  (Select AssesseeNo, ReturnType, SrNo, BSRCode, DateOfDeposit, ChallanNo" & _
+                    strSql = "Select A.TagedChallanID as ChallanRowNo ,B.BSRCode, B.DateOfDeposit , B.ChallanNo, " & _
+                        "sum(A.TotalTDS) as TotalTaxDeposited  " & _
+                        "From " & strChallanSQTable & " A Left Join  (Select AssesseeNo, ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo" & _
                         " From " & strChallanTBl & "  Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "' " & _
-                        " And Upper( Left(IFNULL(Mode,''),1) ) = 'B' ) B on " & _
-                        "A.AssesseeNo = B.AssesseeNo  And A.ReturnType = B.ReturnType And A.ChallanNo = B.SrNo " & _
-                        "Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "'" & _
-                        " And IFNULL(A.UpdationMode,'') Not IN ('Delete')  And LTRIM(RTRIM(PAN)) = '" & strPANSql & "' Group By A.ChallanNo , " & _
+                        " And Upper( Left(IFNULL(ModeOfDeposite,''),1) ) = 'B' ) B on " & _
+                        "A.AssesseeNo = B.AssesseeNo  And A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID " & _
+                        "Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter='Q3' And A.ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "'" & _
+                        " And IFNULL(A.UpdationMode,'') Not IN ('Delete')  And LTRIM(RTRIM(PAN)) = '" & strPANSql & "' Group By A.TagedChallanID , " & _
                         " B.BSRCode, B.DateOfDeposit , B.ChallanNo"
                 End If
             End If
@@ -416,51 +417,51 @@ Partial Public Class frmForm130_16
         End If
 
         ' Q4 repeats the Q1 steps with the Q4 tables and cboQ4.
-        strChallanTBl = "TDS_Form24QChallan_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
-        strChallanSQTable = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
+        strChallanTBl = "TDS_ComputationChallan"
+        strChallanSQTable = "TDSForm138_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         If CheckTableExist(strChallanSQTable) Then
             If UCase(Trim(strPAN)) = "PANAPPLIED" Or UCase(Trim(strPAN)) = "PANNOTAVBL" Or UCase(Trim(strPAN)) = "PANINVALID" Or UCase(Trim(strPAN)) = "" Then
                 If blnIsMySql = False Then
-                    strSql = "Select A.ChallanNo as ChallanRowNo ,B.BSRCode, B.DateOfDeposit , B.ChallanNo, " & _
-                        "sum(A.TotalTDSDeposited) as TotalTaxDeposited  " & _
-                        "From " & strChallanSQTable & " A Left Join  (Select AssesseeNo, ReturnType, SrNo, BSRCode, DateOfDeposit, ChallanNo" & _
+                    strSql = "Select A.TagedChallanID as ChallanRowNo ,B.BSRCode, B.DateOfDeposit , B.ChallanNo, " & _
+                        "sum(A.TotalTDS) as TotalTaxDeposited  " & _
+                        "From " & strChallanSQTable & " A Left Join  (Select AssesseeNo, ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo" & _
                         " From " & strChallanTBl & "  Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "' " & _
-                        " And Upper( Left(ISNULL(Mode,''),1) ) = 'B' ) B on " & _
-                        "A.AssesseeNo = B.AssesseeNo  And A.ReturnType = B.ReturnType And A.ChallanNo = B.SrNo " & _
-                        "Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "'" & _
-                        " And ISNULL(A.UpdationMode,'') Not IN ('Delete')  And LTRIM(RTRIM(EmployeeName)) = '" & strEmployeeNameSql & "' Group By A.ChallanNo , " & _
+                        " And Upper( Left(ISNULL(ModeOfDeposite,''),1) ) = 'B' ) B on " & _
+                        "A.AssesseeNo = B.AssesseeNo  And A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID " & _
+                        "Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter='Q4' And A.ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "'" & _
+                        " And ISNULL(A.UpdationMode,'') Not IN ('Delete')  And LTRIM(RTRIM(EmployeeName)) = '" & strEmployeeNameSql & "' Group By A.TagedChallanID , " & _
                         " B.BSRCode, B.DateOfDeposit , B.ChallanNo"
                 Else
-                    strSql = "Select A.ChallanNo as ChallanRowNo ,B.BSRCode, B.DateOfDeposit , B.ChallanNo, " & _
-                        "sum(A.TotalTDSDeposited) as TotalTaxDeposited  " & _
-                        "From " & strChallanSQTable & " A Left Join  (Select AssesseeNo, ReturnType, SrNo, BSRCode, DateOfDeposit, ChallanNo" & _
+                    strSql = "Select A.TagedChallanID as ChallanRowNo ,B.BSRCode, B.DateOfDeposit , B.ChallanNo, " & _
+                        "sum(A.TotalTDS) as TotalTaxDeposited  " & _
+                        "From " & strChallanSQTable & " A Left Join  (Select AssesseeNo, ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo" & _
                         " From " & strChallanTBl & "  Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "' " & _
-                        " And Upper( Left(Ifnull(Mode,''),1) ) = 'B' ) B on " & _
-                        "A.AssesseeNo = B.AssesseeNo  And A.ReturnType = B.ReturnType And A.ChallanNo = B.SrNo " & _
-                        "Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "'" & _
-                        " And Ifnull(A.UpdationMode,'') Not IN ('Delete')  And LTRIM(RTRIM(EmployeeName)) = '" & strEmployeeNameSql & "' Group By A.ChallanNo , " & _
+                        " And Upper( Left(Ifnull(ModeOfDeposite,''),1) ) = 'B' ) B on " & _
+                        "A.AssesseeNo = B.AssesseeNo  And A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID " & _
+                        "Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter='Q4' And A.ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "'" & _
+                        " And Ifnull(A.UpdationMode,'') Not IN ('Delete')  And LTRIM(RTRIM(EmployeeName)) = '" & strEmployeeNameSql & "' Group By A.TagedChallanID , " & _
                         " B.BSRCode, B.DateOfDeposit , B.ChallanNo"
                 End If
             Else
                 If blnIsMySql = False Then
-                    strSql = "Select A.ChallanNo as ChallanRowNo ,B.BSRCode, B.DateOfDeposit , B.ChallanNo, " & _
-                        "sum(A.TotalTDSDeposited) as TotalTaxDeposited  " & _
-                        "From " & strChallanSQTable & " A Left Join  (Select AssesseeNo, ReturnType, SrNo, BSRCode, DateOfDeposit, ChallanNo" & _
+                    strSql = "Select A.TagedChallanID as ChallanRowNo ,B.BSRCode, B.DateOfDeposit , B.ChallanNo, " & _
+                        "sum(A.TotalTDS) as TotalTaxDeposited  " & _
+                        "From " & strChallanSQTable & " A Left Join  (Select AssesseeNo, ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo" & _
                         " From " & strChallanTBl & "  Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "' " & _
-                        " And Upper( Left(ISNULL(Mode,''),1) ) = 'B' ) B on " & _
-                        "A.AssesseeNo = B.AssesseeNo  And A.ReturnType = B.ReturnType And A.ChallanNo = B.SrNo " & _
-                        "Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "'" & _
-                        " And ISNULL(A.UpdationMode,'') Not IN ('Delete')  And LTRIM(RTRIM(PAN)) = '" & strPANSql & "' Group By A.ChallanNo , " & _
+                        " And Upper( Left(ISNULL(ModeOfDeposite,''),1) ) = 'B' ) B on " & _
+                        "A.AssesseeNo = B.AssesseeNo  And A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID " & _
+                        "Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter='Q4' And A.ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "'" & _
+                        " And ISNULL(A.UpdationMode,'') Not IN ('Delete')  And LTRIM(RTRIM(PAN)) = '" & strPANSql & "' Group By A.TagedChallanID , " & _
                         " B.BSRCode, B.DateOfDeposit , B.ChallanNo"
                 Else
-                    strSql = "Select A.ChallanNo as ChallanRowNo ,B.BSRCode, B.DateOfDeposit , B.ChallanNo, " & _
-                        "sum(A.TotalTDSDeposited) as TotalTaxDeposited  " & _
-                        "From " & strChallanSQTable & " A Left Join  (Select AssesseeNo, ReturnType, SrNo, BSRCode, DateOfDeposit, ChallanNo" & _
+                    strSql = "Select A.TagedChallanID as ChallanRowNo ,B.BSRCode, B.DateOfDeposit , B.ChallanNo, " & _
+                        "sum(A.TotalTDS) as TotalTaxDeposited  " & _
+                        "From " & strChallanSQTable & " A Left Join  (Select AssesseeNo, ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo" & _
                         " From " & strChallanTBl & "  Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "' " & _
-                        " And Upper( Left(IfNULL(Mode,''),1) ) = 'B' ) B on " & _
-                        "A.AssesseeNo = B.AssesseeNo  And A.ReturnType = B.ReturnType And A.ChallanNo = B.SrNo " & _
-                        "Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "'" & _
-                        " And IfNULL(A.UpdationMode,'') Not IN ('Delete')  And LTRIM(RTRIM(PAN)) = '" & strPANSql & "' Group By A.ChallanNo , " & _
+                        " And Upper( Left(IfNULL(ModeOfDeposite,''),1) ) = 'B' ) B on " & _
+                        "A.AssesseeNo = B.AssesseeNo  And A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID " & _
+                        "Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter='Q4' And A.ReturnType = '" & IIf(blnRevise, "Revised", "Original") & "'" & _
+                        " And IfNULL(A.UpdationMode,'') Not IN ('Delete')  And LTRIM(RTRIM(PAN)) = '" & strPANSql & "' Group By A.TagedChallanID , " & _
                         " B.BSRCode, B.DateOfDeposit , B.ChallanNo"
                 End If
             End If

@@ -51,10 +51,10 @@ Partial Public Class frmForm130_16
         Else
             blnRevised = False
         End If
-        ' The quarter table is named from the financial year selected on frmAssesseeIndex. Each
-        ' hyphen becomes an underscore and a quarter suffix from _Q1 to _Q4 is added. A year that
-        ' has no table for a quarter is skipped, leaving that quarter at zero.
-        strTableName = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
+        ' The year table is named from the financial year selected on frmAssesseeIndex. Each
+        ' hyphen becomes an underscore, and the quarter's rows are summed. A year that has no table
+        ' is skipped, leaving the quarter at zero.
+        strTableName = "TDSForm138_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         dblTaxDeducted1 = 0
         dblTaxDeposited1 = 0
         dblAmtPaid1 = 0
@@ -70,15 +70,15 @@ Partial Public Class frmForm130_16
                 If Not blnIsMySql Then
                     ' Val(lblAssesseeNo.Text) gives 0 for text that is not numeric. In that case
                     ' the query matches assessee 0 rather than failing.
-                    strSql = "Select Sum(AmountPaid) as AmtPaid , Sum(TotalTDSDeducted)as TotalTaxDeducted, sum(TotalTDSDeposited) As TotalTaxDeposited From " & strTableName & "  Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' And Isnull(UpdationMode,'') <> 'Delete'" & " And LTrim(RTrim(EmployeeName)) = '" & Replace(strEmployeeName, "'", "''") & "'"
+                    strSql = "Select Sum(AmountPaid) as AmtPaid , Sum(TotalTDS)as TotalTaxDeducted, sum(TotalTDS) As TotalTaxDeposited From " & strTableName & "  Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And Quarter='Q1' And ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' And Isnull(UpdationMode,'') <> 'Delete'" & " And LTrim(RTrim(EmployeeName)) = '" & Replace(strEmployeeName, "'", "''") & "'"
                 Else
-                    strSql = "Select Sum(AmountPaid) as AmtPaid , Sum(TotalTDSDeducted)as TotalTaxDeducted, sum(TotalTDSDeposited) As TotalTaxDeposited From " & strTableName & "  Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' And IFnull(UpdationMode,'') <> 'Delete'" & " And LTrim(RTrim(EmployeeName)) = '" & Replace(strEmployeeName, "'", "''") & "'"
+                    strSql = "Select Sum(AmountPaid) as AmtPaid , Sum(TotalTDS)as TotalTaxDeducted, sum(TotalTDS) As TotalTaxDeposited From " & strTableName & "  Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And Quarter='Q1' And ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' And IFnull(UpdationMode,'') <> 'Delete'" & " And LTrim(RTrim(EmployeeName)) = '" & Replace(strEmployeeName, "'", "''") & "'"
                 End If
             Else
                 If Not blnIsMySql Then
-                    strSql = "Select Sum(AmountPaid) as AmtPaid , Sum(TotalTDSDeducted)as TotalTaxDeducted, sum(TotalTDSDeposited) As TotalTaxDeposited From " & strTableName & "  Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' And Isnull(UpdationMode,'') <> 'Delete'" & " And LTrim(RTrim(PAN)) = '" & Replace(strPAN, "'", "''") & "'"
+                    strSql = "Select Sum(AmountPaid) as AmtPaid , Sum(TotalTDS)as TotalTaxDeducted, sum(TotalTDS) As TotalTaxDeposited From " & strTableName & "  Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And Quarter='Q1' And ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' And Isnull(UpdationMode,'') <> 'Delete'" & " And LTrim(RTrim(PAN)) = '" & Replace(strPAN, "'", "''") & "'"
                 Else
-                    strSql = "Select Sum(AmountPaid) as AmtPaid , Sum(TotalTDSDeducted)as TotalTaxDeducted, sum(TotalTDSDeposited) As TotalTaxDeposited From " & strTableName & "  Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' And IFnull(UpdationMode,'') <> 'Delete'" & " And LTrim(RTrim(PAN)) = '" & Replace(strPAN, "'", "''") & "'"
+                    strSql = "Select Sum(AmountPaid) as AmtPaid , Sum(TotalTDS)as TotalTaxDeducted, sum(TotalTDS) As TotalTaxDeposited From " & strTableName & "  Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And Quarter='Q1' And ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' And IFnull(UpdationMode,'') <> 'Delete'" & " And LTrim(RTrim(PAN)) = '" & Replace(strPAN, "'", "''") & "'"
                 End If
             End If
 
@@ -112,7 +112,7 @@ Partial Public Class frmForm130_16
         Else
             blnRevised = False
         End If
-        strTableName = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
+        strTableName = "TDSForm138_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         dblTaxDeducted2 = 0
         dblTaxDeposited2 = 0
         dblAmtPaid2 = 0
@@ -120,15 +120,15 @@ Partial Public Class frmForm130_16
         If CheckTableExist(strTableName) Then
             If UCase(Trim(strPAN)) = "PANAPPLIED" Or UCase(Trim(strPAN)) = "PANNOTAVBL" Or UCase(Trim(strPAN)) = "PANINVALID" Or UCase(Trim(strPAN)) = "" Then
                 If Not blnIsMySql Then
-                    strSql = "Select Sum(AmountPaid) as AmtPaid , Sum(TotalTDSDeducted)as TotalTaxDeducted, sum(TotalTDSDeposited) As TotalTaxDeposited From " & strTableName & "  Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' And Isnull(UpdationMode,'') <> 'Delete'" & " And LTrim(RTrim(EmployeeName)) = '" & Replace(strEmployeeName, "'", "''") & "'"
+                    strSql = "Select Sum(AmountPaid) as AmtPaid , Sum(TotalTDS)as TotalTaxDeducted, sum(TotalTDS) As TotalTaxDeposited From " & strTableName & "  Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And Quarter='Q2' And ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' And Isnull(UpdationMode,'') <> 'Delete'" & " And LTrim(RTrim(EmployeeName)) = '" & Replace(strEmployeeName, "'", "''") & "'"
                 Else
-                    strSql = "Select Sum(AmountPaid) as AmtPaid , Sum(TotalTDSDeducted)as TotalTaxDeducted, sum(TotalTDSDeposited) As TotalTaxDeposited From " & strTableName & "  Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' And IFnull(UpdationMode,'') <> 'Delete'" & " And LTrim(RTrim(EmployeeName)) = '" & Replace(strEmployeeName, "'", "''") & "'"
+                    strSql = "Select Sum(AmountPaid) as AmtPaid , Sum(TotalTDS)as TotalTaxDeducted, sum(TotalTDS) As TotalTaxDeposited From " & strTableName & "  Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And Quarter='Q2' And ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' And IFnull(UpdationMode,'') <> 'Delete'" & " And LTrim(RTrim(EmployeeName)) = '" & Replace(strEmployeeName, "'", "''") & "'"
                 End If
             Else
                 If Not blnIsMySql Then
-                    strSql = "Select Sum(AmountPaid) as AmtPaid , Sum(TotalTDSDeducted)as TotalTaxDeducted, sum(TotalTDSDeposited) As TotalTaxDeposited From " & strTableName & "  Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' And Isnull(UpdationMode,'') <> 'Delete'" & " And LTrim(RTrim(PAN)) = '" & Replace(strPAN, "'", "''") & "'"
+                    strSql = "Select Sum(AmountPaid) as AmtPaid , Sum(TotalTDS)as TotalTaxDeducted, sum(TotalTDS) As TotalTaxDeposited From " & strTableName & "  Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And Quarter='Q2' And ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' And Isnull(UpdationMode,'') <> 'Delete'" & " And LTrim(RTrim(PAN)) = '" & Replace(strPAN, "'", "''") & "'"
                 Else
-                    strSql = "Select Sum(AmountPaid) as AmtPaid , Sum(TotalTDSDeducted)as TotalTaxDeducted, sum(TotalTDSDeposited) As TotalTaxDeposited From " & strTableName & "  Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' And IFnull(UpdationMode,'') <> 'Delete'" & " And LTrim(RTrim(PAN)) = '" & Replace(strPAN, "'", "''") & "'"
+                    strSql = "Select Sum(AmountPaid) as AmtPaid , Sum(TotalTDS)as TotalTaxDeducted, sum(TotalTDS) As TotalTaxDeposited From " & strTableName & "  Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And Quarter='Q2' And ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' And IFnull(UpdationMode,'') <> 'Delete'" & " And LTrim(RTrim(PAN)) = '" & Replace(strPAN, "'", "''") & "'"
                 End If
             End If
 
@@ -156,7 +156,7 @@ Partial Public Class frmForm130_16
         Else
             blnRevised = False
         End If
-        strTableName = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
+        strTableName = "TDSForm138_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         dblTaxDeducted3 = 0
         dblTaxDeposited3 = 0
         dblAmtPaid3 = 0
@@ -164,15 +164,15 @@ Partial Public Class frmForm130_16
         If CheckTableExist(strTableName) Then
             If UCase(Trim(strPAN)) = "PANAPPLIED" Or UCase(Trim(strPAN)) = "PANNOTAVBL" Or UCase(Trim(strPAN)) = "PANINVALID" Or UCase(Trim(strPAN)) = "" Then
                 If Not blnIsMySql Then
-                    strSql = "Select Sum(AmountPaid) as AmtPaid , Sum(TotalTDSDeducted)as TotalTaxDeducted, sum(TotalTDSDeposited) As TotalTaxDeposited From " & strTableName & "  Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' And Isnull(UpdationMode,'') <> 'Delete'" & " And LTrim(RTrim(EmployeeName)) = '" & Replace(strEmployeeName, "'", "''") & "'"
+                    strSql = "Select Sum(AmountPaid) as AmtPaid , Sum(TotalTDS)as TotalTaxDeducted, sum(TotalTDS) As TotalTaxDeposited From " & strTableName & "  Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And Quarter='Q3' And ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' And Isnull(UpdationMode,'') <> 'Delete'" & " And LTrim(RTrim(EmployeeName)) = '" & Replace(strEmployeeName, "'", "''") & "'"
                 Else
-                    strSql = "Select Sum(AmountPaid) as AmtPaid , Sum(TotalTDSDeducted)as TotalTaxDeducted, sum(TotalTDSDeposited) As TotalTaxDeposited From " & strTableName & "  Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' And IFnull(UpdationMode,'') <> 'Delete'" & " And LTrim(RTrim(EmployeeName)) = '" & Replace(strEmployeeName, "'", "''") & "'"
+                    strSql = "Select Sum(AmountPaid) as AmtPaid , Sum(TotalTDS)as TotalTaxDeducted, sum(TotalTDS) As TotalTaxDeposited From " & strTableName & "  Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And Quarter='Q3' And ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' And IFnull(UpdationMode,'') <> 'Delete'" & " And LTrim(RTrim(EmployeeName)) = '" & Replace(strEmployeeName, "'", "''") & "'"
                 End If
             Else
                 If Not blnIsMySql Then
-                    strSql = "Select Sum(AmountPaid) as AmtPaid , Sum(TotalTDSDeducted)as TotalTaxDeducted, sum(TotalTDSDeposited) As TotalTaxDeposited From " & strTableName & " Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' And Isnull(UpdationMode,'') <> 'Delete'" & " And LTrim(RTrim(PAN)) = '" & Replace(strPAN, "'", "''") & "'"
+                    strSql = "Select Sum(AmountPaid) as AmtPaid , Sum(TotalTDS)as TotalTaxDeducted, sum(TotalTDS) As TotalTaxDeposited From " & strTableName & " Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And Quarter='Q3' And ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' And Isnull(UpdationMode,'') <> 'Delete'" & " And LTrim(RTrim(PAN)) = '" & Replace(strPAN, "'", "''") & "'"
                 Else
-                    strSql = "Select Sum(AmountPaid) as AmtPaid , Sum(TotalTDSDeducted)as TotalTaxDeducted, sum(TotalTDSDeposited) As TotalTaxDeposited From " & strTableName & " Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' And IFnull(UpdationMode,'') <> 'Delete'" & " And LTrim(RTrim(PAN)) = '" & Replace(strPAN, "'", "''") & "'"
+                    strSql = "Select Sum(AmountPaid) as AmtPaid , Sum(TotalTDS)as TotalTaxDeducted, sum(TotalTDS) As TotalTaxDeposited From " & strTableName & " Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And Quarter='Q3' And ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' And IFnull(UpdationMode,'') <> 'Delete'" & " And LTrim(RTrim(PAN)) = '" & Replace(strPAN, "'", "''") & "'"
                 End If
             End If
 
@@ -200,7 +200,7 @@ Partial Public Class frmForm130_16
         Else
             blnRevised = False
         End If
-        strTableName = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
+        strTableName = "TDSForm138_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
         dblTaxDeducted4 = 0
         dblTaxDeposited4 = 0
         dblAmtPaid4 = 0
@@ -208,15 +208,15 @@ Partial Public Class frmForm130_16
         If CheckTableExist(strTableName) Then
             If UCase(Trim(strPAN)) = "PANAPPLIED" Or UCase(Trim(strPAN)) = "PANNOTAVBL" Or UCase(Trim(strPAN)) = "PANINVALID" Or UCase(Trim(strPAN)) = "" Then
                 If Not blnIsMySql Then
-                    strSql = "Select Sum(AmountPaid) as AmtPaid , Sum(TotalTDSDeducted)as TotalTaxDeducted, sum(TotalTDSDeposited) As TotalTaxDeposited From " & strTableName & "  Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' And Isnull(UpdationMode,'') <> 'Delete'" & " And LTrim(RTrim(EmployeeName)) = '" & Replace(strEmployeeName, "'", "''") & "'"
+                    strSql = "Select Sum(AmountPaid) as AmtPaid , Sum(TotalTDS)as TotalTaxDeducted, sum(TotalTDS) As TotalTaxDeposited From " & strTableName & "  Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And Quarter='Q4' And ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' And Isnull(UpdationMode,'') <> 'Delete'" & " And LTrim(RTrim(EmployeeName)) = '" & Replace(strEmployeeName, "'", "''") & "'"
                 Else
-                    strSql = "Select Sum(AmountPaid) as AmtPaid , Sum(TotalTDSDeducted)as TotalTaxDeducted, sum(TotalTDSDeposited) As TotalTaxDeposited From " & strTableName & "  Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' And Ifnull(UpdationMode,'') <> 'Delete'" & " And LTrim(RTrim(EmployeeName)) = '" & Replace(strEmployeeName, "'", "''") & "'"
+                    strSql = "Select Sum(AmountPaid) as AmtPaid , Sum(TotalTDS)as TotalTaxDeducted, sum(TotalTDS) As TotalTaxDeposited From " & strTableName & "  Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And Quarter='Q4' And ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' And Ifnull(UpdationMode,'') <> 'Delete'" & " And LTrim(RTrim(EmployeeName)) = '" & Replace(strEmployeeName, "'", "''") & "'"
                 End If
             Else
                 If Not blnIsMySql Then
-                    strSql = "Select Sum(AmountPaid) as AmtPaid , Sum(TotalTDSDeducted)as TotalTaxDeducted, sum(TotalTDSDeposited) As TotalTaxDeposited From " & strTableName & "  Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' And Isnull(UpdationMode,'') <> 'Delete'" & " And LTrim(RTrim(PAN)) = '" & Replace(strPAN, "'", "''") & "'"
+                    strSql = "Select Sum(AmountPaid) as AmtPaid , Sum(TotalTDS)as TotalTaxDeducted, sum(TotalTDS) As TotalTaxDeposited From " & strTableName & "  Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And Quarter='Q4' And ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' And Isnull(UpdationMode,'') <> 'Delete'" & " And LTrim(RTrim(PAN)) = '" & Replace(strPAN, "'", "''") & "'"
                 Else
-                    strSql = "Select Sum(AmountPaid) as AmtPaid , Sum(TotalTDSDeducted)as TotalTaxDeducted, sum(TotalTDSDeposited) As TotalTaxDeposited From " & strTableName & "  Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' And Ifnull(UpdationMode,'') <> 'Delete'" & " And LTrim(RTrim(PAN)) = '" & Replace(strPAN, "'", "''") & "'"
+                    strSql = "Select Sum(AmountPaid) as AmtPaid , Sum(TotalTDS)as TotalTaxDeducted, sum(TotalTDS) As TotalTaxDeposited From " & strTableName & "  Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And Quarter='Q4' And ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' And Ifnull(UpdationMode,'') <> 'Delete'" & " And LTrim(RTrim(PAN)) = '" & Replace(strPAN, "'", "''") & "'"
                 End If
             End If
 

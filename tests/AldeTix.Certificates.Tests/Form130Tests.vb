@@ -51,4 +51,72 @@ Public Class Form130Tests
         Assert.True(File.Exists(Steps.SaveAs) AndAlso File.ReadAllText(Steps.SaveAs).Contains("EMPLOYEE ONE"), String.Join(" | ", Ui.Messages))
         Deductor.CloseChildren()
     End Sub
+
+    <Fact>
+    Public Sub CertificateFrom24Q_TakesTheAnnexureAndTheQuarterSavedThroughForm138()
+        Dim no = Steps.Selected()
+        Sql("Delete From " & Annual & " Where AssesseeNo=" & no)
+        Sql("Delete From " & Quarterly & " Where AssesseeNo=" & no)
+        ' The employee's Q1 salary row saved through Form 138, and the year's computation saved
+        ' through its Q4 salary annexure.
+        Ui.Run(Sub()
+                   Click(Ctl(Of Label)(DefaultForm("frmAssesseeIndex"), "lbl24Q1"))
+                   Dim q1 = Deductor.Child("frm138_SalaryTDSComputation")
+                   Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(q1, "sprEntry_Sheet1")
+                   sheet.Cells(2, 1).Value = "EMPLOYEE ONE"
+                   sheet.Cells(2, 5).Value = "AAAPE1234E"
+                   sheet.Cells(0, 1).Value = "30/04/2026"
+                   sheet.Cells(1, 1).Value = "30/04/2026"
+                   sheet.Cells(5, 1).Value = 300000
+                   sheet.Cells(1, 3).Value = 7000
+                   sheet.Cells(2, 3).Value = 7000
+                   sheet.Cells(5, 3).Value = 7000
+                   sheet.Cells(6, 3).Value = "Yes"
+                   Ctl(Of Button)(q1, "btnF5").PerformClick()
+                   Click(Ctl(Of Label)(DefaultForm("frmAssesseeIndex"), "lbl24Q4"))
+                   Ctl(Of Button)(Deductor.Child("frm138_SalaryTDSComputation"), "btnSalaryAnnexure").PerformClick()
+                   Dim annexure = Deductor.Child("frmAnnualSalaryComputationFY1819New")
+                   sheet = Field(Of FarPoint.Win.Spread.SheetView)(annexure, "sprEntry_Sheet1")
+                   sheet.Cells(0, 1).Value = "EMPLOYEE ONE"
+                   sheet.Cells(1, 1).Value = "G-Other"
+                   sheet.Cells(2, 1).Value = "AAAPE1234E"
+                   sheet.Cells(4, 1).Value = "01/04/2026"
+                   sheet.Cells(5, 1).Value = "31/03/2027"
+                   sheet.Cells(6, 1).Value = 1500000
+                   Ctl(Of Button)(annexure, "btnF5").PerformClick()
+               End Sub)
+        Deductor.CloseChildren()
+        Ui.Messages.Clear()
+        Ui.Run(Sub()
+                   Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form16FY1819ToolStripMenuItem7").PerformClick()
+                   Dim f = Deductor.Child("frmForm130_16")
+                   Ctl(Of RadioButton)(f, "rad24Q").Checked = True
+                   Ctl(Of Button)(f, "btnGenerateCertificate").PerformClick()
+               End Sub)
+        Assert.True(Ui.Messages.SequenceEqual({"This will delete all existing generated certificate for the selected criterion and generate the certificate freshly. Do you want to continue?", "Certificate Generate Successfully"}), String.Join(" | ", Ui.Messages))
+        Assert.Equal("7000", CStr(Sql("Select TotalTDSDeducted From TDS_TRACES_Certificate_Info_16 Where AssesseeNo=" & no & " And FormType='16New-24Q' And DeducteePAN='AAAPE1234E'")))
+        Deductor.CloseChildren()
+    End Sub
+
+    ' A year whose Q4 salary annexure table is not there gets the form's refusal, and no word
+    ' of success.
+    <Fact>
+    Public Sub CertificateFrom24Q_WithoutTheAnnexure_IsRefused()
+        Steps.Selected()
+        Ui.Messages.Clear()
+        Sql("Rename Table " & Annual & " To " & Annual & "_kept")
+        Try
+            Ui.Run(Sub()
+                       Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form16FY1819ToolStripMenuItem7").PerformClick()
+                       Dim f = Deductor.Child("frmForm130_16")
+                       Ctl(Of RadioButton)(f, "rad24Q").Checked = True
+                       Ctl(Of Button)(f, "btnGenerateCertificate").PerformClick()
+                   End Sub)
+            Assert.Equal({"This will delete all existing generated certificate for the selected criterion and generate the certificate freshly. Do you want to continue?",
+                          "Form 24Q - Quarter-4- Salary Annexure not present for the selected AY. Certificate can not be generated"}, Ui.Messages)
+        Finally
+            Sql("Rename Table " & Annual & "_kept To " & Annual)
+            Deductor.CloseChildren()
+        End Try
+    End Sub
 End Class
