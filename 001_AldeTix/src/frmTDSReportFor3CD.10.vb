@@ -83,7 +83,7 @@ Partial Public Class frmTDSReportFor3CD
             ' IsNull around Sum means one row always comes back, holding 0 when nothing matches.
             ' The amount check below decides whether a row is added.
             strSql = "Select Isnull(Sum(TotalAmtPaid),0) as AmtPaymentOrReceipt,IsNull(Sum(TDS),0) as AmtOfTaxDeducted "
-            strSql = strSql & "From [TDS_Form26QB] Where AssesseeNo=@AssesseeNo And FY=@FY"
+            strSql = strSql & "From [Form 26QB] Where AssesseeNo=@AssesseeNo And FY=@FY"
             ' Only returns that have an acknowledgement number are counted.
             strSql = strSql & " And AckNo <> '' "
 

@@ -754,7 +754,7 @@ Partial Public Class frmTDSReportFor3CD
         If chkInclude26QB.Checked = True Then
             ' Property-purchase deductions are selected by FY directly. No return type,
             ' start-of-year date or duplicate check applies to them.
-            sqlstring = "Select Isnull(Interest,0) as InterestPaid,DepositDate From [TDS_Form26QB] Where AssesseeNo = @AssesseeNo And FY = @FY And AckNo <> '' And Interest > 0"
+            sqlstring = "Select Isnull(Interest,0) as InterestPaid,DepositDate From [Form 26QB] Where AssesseeNo = @AssesseeNo And FY = @FY And AckNo <> '' And Interest > 0"
             cmdChallan = New SqlCommand(sqlstring, cnTPTDS)
             cmdChallan.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
             cmdChallan.Parameters.AddWithValue("@FY", lblFY.Text)

@@ -84,7 +84,7 @@ Partial Public Class frmTDSReportFor3CD
             cmdSCASearch = Nothing
         End If
         If chkInclude26QB.Checked = True Then
-            strSql = "Select Isnull(Interest,0) as InterestPaid,DepositDate From [TDS_Form26QB] Where AssesseeNo = @AssesseeNo And FY = @FY And AckNo <> '' And Interest > 0"
+            strSql = "Select Isnull(Interest,0) as InterestPaid,DepositDate From [Form 26QB] Where AssesseeNo = @AssesseeNo And FY = @FY And AckNo <> '' And Interest > 0"
             cmdSCASearch = New SqlCommand(strSql, cnTPTDS)
             cmdSCASearch.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
             cmdSCASearch.Parameters.AddWithValue("@FY", lblFY.Text)

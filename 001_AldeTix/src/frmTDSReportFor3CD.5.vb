@@ -79,7 +79,7 @@ Partial Public Class frmTDSReportFor3CD
         If chkInclude26QB.Checked = True Then
             ' Only acknowledged 26QB entries are counted; IsNull makes the sums 0 when none match,
             ' so one row is always read.
-            strSQLGetReturnForm = "Select Isnull(Sum(TotalAmtPaid),0) as AmtPaymentOrReceipt,IsNull(Sum(TDS),0) as AmtOfTaxDeducted From [TDS_Form26QB] Where AssesseeNo=@AssesseeNo And FY=@FY And AckNo <> '' "
+            strSQLGetReturnForm = "Select Isnull(Sum(TotalAmtPaid),0) as AmtPaymentOrReceipt,IsNull(Sum(TDS),0) as AmtOfTaxDeducted From [Form 26QB] Where AssesseeNo=@AssesseeNo And FY=@FY And AckNo <> '' "
             cmd = New SqlCommand(strSQLGetReturnForm, cnTPTDS)
             cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
             cmd.Parameters.AddWithValue("@FY", lblFY.Text)

@@ -74,7 +74,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         ' total is above zero.
         If chkInclude26QB.Checked Then
             strSelectQry26QB = "Select IfNull(Sum(TotalAmtPaid),0) as AmtPaymentOrReceipt," &
-                              "IfNull(Sum(TDS),0) as AmtOfTaxDeducted From TDS_Form26QB Where AssesseeNo=@AssesseeNo And FY=@FY And AckNo <> '' "
+                              "IfNull(Sum(TDS),0) as AmtOfTaxDeducted From `Form 26QB` Where AssesseeNo=@AssesseeNo And FY=@FY And AckNo <> '' "
             myCmd = New MySql.Data.MySqlClient.MySqlCommand(strSelectQry26QB, cnTPTDSMySql)
             myCmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
             myCmd.Parameters.AddWithValue("@FY", lblFY.Text)

@@ -766,7 +766,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         ''26QB===============================================================
         If chkInclude26QB.Checked = True Then
             'also update the 26QB Interest
-            strQuery = "Select IfNull(Interest,0) as InterestPaid,DepositDate From TDS_Form26QB" _
+            strQuery = "Select IfNull(Interest,0) as InterestPaid,DepositDate From `Form 26QB`" _
                           & " Where AssesseeNo=@AssesseeNo And FY=@FY" _
                           & " And AckNo <> '' And Interest > 0"
             ' This query filters on the FY column, while the quarter blocks filter on the deposit

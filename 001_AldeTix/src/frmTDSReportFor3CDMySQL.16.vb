@@ -94,7 +94,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         End If
 
         If chkInclude26QB.Checked = True Then
-            strSql = "Select IfNull(Interest,0) as InterestPaid,DepositDate From TDS_Form26QB Where AssesseeNo=@AssesseeNo And FY=@FY And AckNo <> '' And Interest > 0"
+            strSql = "Select IfNull(Interest,0) as InterestPaid,DepositDate From `Form 26QB` Where AssesseeNo=@AssesseeNo And FY=@FY And AckNo <> '' And Interest > 0"
             mysqlCmd = New MySql.Data.MySqlClient.MySqlCommand(strSql, cnTPTDSMySql)
             mysqlCmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
             mysqlCmd.Parameters.AddWithValue("@FY", lblFY.Text)

@@ -72,7 +72,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         If chkInclude26QB.Checked Then
             ' Only returns with a non-empty AckNo are summed. IfNull makes the query return one
             ' row of zeros when none match.
-            mysql = "Select IfNull(Sum(TotalAmtPaid),0) as AmtPaymentOrReceipt,IfNull(Sum(TDS),0) as AmtOfTaxDeducted From TDS_Form26QB Where AssesseeNo=@AssesseeNo And FY=@FY And AckNo <> '' "
+            mysql = "Select IfNull(Sum(TotalAmtPaid),0) as AmtPaymentOrReceipt,IfNull(Sum(TDS),0) as AmtOfTaxDeducted From `Form 26QB` Where AssesseeNo=@AssesseeNo And FY=@FY And AckNo <> '' "
             cmd = New MySqlCommand(mysql, TaxPro_TDS.cnTPTDSMySql)
             cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
             cmd.Parameters.AddWithValue("@FY", lblFY.Text)

@@ -99,6 +99,45 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub TDSReportFor3CDIncludesThe26QBStatementSavedThroughForm141()
+        Dim no = Deductor.Selected()
+        Sql("Delete From `Form 26QB` Where AssesseeNo=" & no)
+        Sql("Delete From TDS_TDSTCSSummary_3CD Where AssesseeNo=" & no)
+        Ui.Messages.Clear()
+        Try
+            Ui.Run(Sub()
+                       Dim main = DefaultForm("MDIParent1")
+                       main.GetType().GetMethod("ChallancumReturn26QBToolStripMenuItem_Click").Invoke(main, New Object() {main, EventArgs.Empty})
+                       Dim f = DefaultForm("frmForm141")
+                       Ctl(Of ComboBox)(f, "cboMonth").SelectedIndex = 0
+                       Ctl(Of MaskedTextBox)(f, "txtTransfereePAN").Text = "AAAPB1111B"
+                       Ctl(Of MaskedTextBox)(f, "txtTransferorPAN").Text = "AAAPS2222S"
+                       Ctl(Of TextBox)(f, "txtTotalAmtPaid").Text = "5000000"
+                       Ctl(Of TextBox)(f, "txtTDS").Text = "50000"
+                       Ctl(Of TextBox)(f, "txtAckNo").Text = "AB1234567"
+                       Click(Ctl(Of Button)(f, "btnSave"))
+                       f.Close()
+                   End Sub)
+            Menu("TDSReportFor3CDToolStripMenuItem7")
+            Dim rows = Ui.Run(Function()
+                                  Dim f = DefaultForm("frmTDSReportFor3CDMySQL")
+                                  Ctl(Of ComboBox)(f, "cboReportType").SelectedIndex = 0
+                                  Ctl(Of ComboBox)(f, "cboGenerateFrom").SelectedIndex = 0
+                                  Assert.True(Ctl(Of CheckBox)(f, "chkInclude26QB").Checked)
+                                  Ctl(Of Button)(f, "btnGenerateTDSSummaryReport").PerformClick()
+                                  Dim sheet = Field(Of SheetView)(f, "sprTDSReport_Sheet1")
+                                  Return Enumerable.Range(0, sheet.RowCount).Select(Function(r) Texts(sheet, r)).ToList()
+                              End Function)
+            ' The statement's payment and tax make the 194IA row.
+            Dim row = rows.FirstOrDefault(Function(r) r(1) = "194IA")
+            Assert.True(row IsNot Nothing, String.Join(" | ", Ui.Messages))
+            Assert.Equal({"5000000", "50000"}, {CStr(Val(row(3))), CStr(Val(row(6)))})
+        Finally
+            Deductor.CloseChildren()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub CorporateReportSumsTheChallansTaggedInTheReturn()
         Dim no = Deductor.Selected()
         Dim table = "TDSForm140_NonSalaryTDSTransaction_2026_2027"
