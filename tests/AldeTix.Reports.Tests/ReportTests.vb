@@ -39,6 +39,42 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub TDSSummariesShowTheReturnSavedThroughForm140()
+        Dim no = Deductor.Selected()
+        Returns.Clear(no)
+        ' Two rows of one deductee saved through the return; the client list then ticks the
+        ' quarter, which the report's status grid takes.
+        Returns.Form140(50000, 25000)
+        Deductor.CloseChildren()
+        Dim tick = Ui.Run(Function()
+                              Dim list = DefaultForm("frmAssesseeIndex")
+                              Click(Ctl(Of ListView)(list, "lstList"))
+                              Ctl(Of ComboBox)(list, "cboFY").Text = FY
+                              Return Ctl(Of Label)(list, "lbl26Q1").Text
+                          End Function)
+        Assert.Equal("ü", tick)
+        Ui.Messages.Clear()
+        Try
+            Menu("ReportsToolStripMenuItem")
+            Dim rows = Ui.Run(Function()
+                                  Dim f = DefaultForm("frmETDSReport")
+                                  Ctl(Of RadioButton)(f, "radTDSSummaryReport").Checked = True
+                                  Ctl(Of Button)(f, "btnGenerateTDSSummaryReport").PerformClick()
+                                  Dim summary = Field(Of SheetView)(f, "sprReport_Sheet1")
+                                  Ctl(Of Button)(f, "btnGenerateSectionWiseSummaryReport").PerformClick()
+                                  Dim sections = Field(Of SheetView)(f, "sprSectionWiseReport_Sheet1")
+                                  Return {Texts(summary, 0), Texts(summary, 1), Texts(sections, 0)}
+                              End Function)
+            Assert.True("AAAPS1234S" = rows(0)(0), String.Join(" | ", Ui.Messages) & " | " & String.Join("|", rows(0)))
+            Assert.Equal({"SUPPLIER ONE", "140", "Q1", "Original", "94C"}, rows(0).Skip(1).Take(5))
+            Assert.Equal({"Total", "75000", "1500"}, {rows(1)(2), CStr(Val(rows(1)(7))), CStr(Val(rows(1)(8)))})
+            Assert.True(String.Join("|", rows(2)).Contains("94C"), String.Join("|", rows(2)))
+        Finally
+            Deductor.CloseChildren()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TDSReportFor3CDListsTheFurnishedReturnWithItsDueDate()
         Dim no = Deductor.Selected()
         SaveReturnRow(no)
@@ -57,6 +93,45 @@ Public Class ReportTests
             Assert.Equal("26Q", rows(0)(1))
             Assert.Equal("31/07/2026", rows(0)(3))
             Assert.Equal(1L, CLng(Sql("Select Count(*) From TDS_TDSReturnFileSummary_3CD Where AssesseeNo=" & no & " And FY='" & FY & "'")))
+        Finally
+            Deductor.CloseChildren()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TDSReportFor3CDIncludesThe26QBStatementSavedThroughForm141()
+        Dim no = Deductor.Selected()
+        Sql("Delete From `Form 26QB` Where AssesseeNo=" & no)
+        Sql("Delete From TDS_TDSTCSSummary_3CD Where AssesseeNo=" & no)
+        Ui.Messages.Clear()
+        Try
+            Ui.Run(Sub()
+                       Dim main = DefaultForm("MDIParent1")
+                       main.GetType().GetMethod("ChallancumReturn26QBToolStripMenuItem_Click").Invoke(main, New Object() {main, EventArgs.Empty})
+                       Dim f = DefaultForm("frmForm141")
+                       Ctl(Of ComboBox)(f, "cboMonth").SelectedIndex = 0
+                       Ctl(Of MaskedTextBox)(f, "txtTransfereePAN").Text = "AAAPB1111B"
+                       Ctl(Of MaskedTextBox)(f, "txtTransferorPAN").Text = "AAAPS2222S"
+                       Ctl(Of TextBox)(f, "txtTotalAmtPaid").Text = "5000000"
+                       Ctl(Of TextBox)(f, "txtTDS").Text = "50000"
+                       Ctl(Of TextBox)(f, "txtAckNo").Text = "AB1234567"
+                       Click(Ctl(Of Button)(f, "btnSave"))
+                       f.Close()
+                   End Sub)
+            Menu("TDSReportFor3CDToolStripMenuItem7")
+            Dim rows = Ui.Run(Function()
+                                  Dim f = DefaultForm("frmTDSReportFor3CDMySQL")
+                                  Ctl(Of ComboBox)(f, "cboReportType").SelectedIndex = 0
+                                  Ctl(Of ComboBox)(f, "cboGenerateFrom").SelectedIndex = 0
+                                  Assert.True(Ctl(Of CheckBox)(f, "chkInclude26QB").Checked)
+                                  Ctl(Of Button)(f, "btnGenerateTDSSummaryReport").PerformClick()
+                                  Dim sheet = Field(Of SheetView)(f, "sprTDSReport_Sheet1")
+                                  Return Enumerable.Range(0, sheet.RowCount).Select(Function(r) Texts(sheet, r)).ToList()
+                              End Function)
+            ' The statement's payment and tax make the 194IA row.
+            Dim row = rows.FirstOrDefault(Function(r) r(1) = "194IA")
+            Assert.True(row IsNot Nothing, String.Join(" | ", Ui.Messages))
+            Assert.Equal({"5000000", "50000"}, {CStr(Val(row(3))), CStr(Val(row(6)))})
         Finally
             Deductor.CloseChildren()
         End Try
