@@ -166,13 +166,13 @@ PROC_ERR:
             If UCase(Microsoft.VisualBasic.Right(strFileName, 4)) = ".ZIP" Then
                 strTextFileName = strFileName
                 ' Quotes are removed from the TAN so it cannot break the quoted command-line
-                ' arguments. Shell returns without waiting for the program to finish.
-                Shell(Application.StartupPath & "\UNZipApp.exe """ & Replace(txtTAN.Text, """", "") & """ """ & strTextFileName & """", AppWinStyle.Hide)
+                ' arguments. Shell waits for the program, which extracts the .txt and deletes the zip.
+                Shell(Application.StartupPath & "\UNZipApp.exe """ & Replace(txtTAN.Text, """", "") & """ """ & strTextFileName & """", AppWinStyle.Hide, True)
                 ' Answering No here leaves any data already saved for the year untouched.
                 If MsgBox("This will delete all the certificate for the AY in File and regenerate the certificate" & vbCrLf & "Do you want to continue?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.No Then
                     Exit Sub
                 Else
-                    If File.Exists(strTextFileName) Then
+                    If Not File.Exists(strTextFileName) Then
                         ' The replace ignores case, so "FILE.ZIP" becomes "FILE.txt".
                         strFileName = Replace(strFileName, ".zip", ".txt", 1, -1, CompareMethod.Text)
                     End If

@@ -182,16 +182,15 @@ Err_Form_load:
         strFilePath = fd.FileName
         If UCase(Strings.Right(strFilePath, 4)) = ".ZIP" Then
             strPath = strFilePath
-            ' Shell returns without waiting for UNZipApp to finish. The extracted .txt is opened
-            ' only after the confirmation prompt below. Double quotes are stripped from the TAN so
-            ' it cannot end the quoted argument early.
-            Shell(Application.StartupPath & "\UNZipApp.exe """ & Replace(txtTAN.Text, """", "") & """ """ & strPath & """", AppWinStyle.Hide)
+            ' Shell waits for UNZipApp, which extracts the .txt beside the zip and deletes the zip.
+            ' Double quotes are stripped from the TAN so it cannot end the quoted argument early.
+            Shell(Application.StartupPath & "\UNZipApp.exe """ & Replace(txtTAN.Text, """", "") & """ """ & strPath & """", AppWinStyle.Hide, True)
             ' Only the zip route asks before replacing. A .txt file replaces the AY's certificates
             ' without a prompt.
             If MsgBox("This will delete all the certificate for the AY in File and regenerate the certificate" & vbCrLf & "Do you want to continue?", vbYesNo + vbQuestion) = vbNo Then
                 Exit Sub
             End If
-            If System.IO.File.Exists(strPath) = True Then
+            If System.IO.File.Exists(strPath) = False Then
                 ' The path is swapped case-insensitively for every ".zip" in it, so
                 ' "C:\Data\ABC.ZIP" becomes "C:\Data\ABC.txt".
                 strFilePath = Replace(strFilePath, ".zip", ".txt", 1, -1, CompareMethod.Text)
