@@ -949,7 +949,7 @@ Partial Class frmForm36
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.AutoScroll = True
-        Me.AutoSize = True
+        Me.AutoSize = False
         Me.ClientSize = New System.Drawing.Size(992, 713)
         Me.Controls.Add(Me.pnlMain)
         Me.Controls.Add(Me.Panel1)

@@ -10,6 +10,8 @@ Public Class SmsTests
         Ui.Messages.Clear()
         Ui.Run(Sub()
                    Dim list = DefaultForm("frmAssesseeIndex")
+                   ' An earlier search would leave the new assessees out of the list the save selects from.
+                   Field(Of TextBox)(list, "txtSearch").Text = ""
                    For Each i In {1, 2}
                        Field(Of Button)(list, "btnAdd").PerformClick()
                        Field(Of TextBox)(list, "txtPAN").Text = "ZQXPS" & ((n + i) Mod 10000).ToString("0000") & "K"
