@@ -35,7 +35,8 @@ Partial Public Class frmForm16
         Dim dblDeducted As Double
         Dim strFormType As String = ""
 
-        strTableName = "TDS_Form24QSalary_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_")
+        ' The 24Q Q4 annual salary computation (F12) saves the year's table, on MySQL named with "_" for "-".
+        strTableName = "TDS_AnnualSalaryTDSTransaction_" & IIf(blnIsMySql, frmAssesseeIndex.cboFY.Text.Replace("-", "_"), frmAssesseeIndex.cboFY.Text)
         If CheckTableExist(strTableName) = False Then
             MsgBox("Form 24Q - Quarter-4- Salary Annexure not present for the selected AY. Certificate can not be generated")
             Exit Sub
@@ -114,10 +115,10 @@ Partial Public Class frmForm16
         tblInfo = GetTable(strSqlInfo)
         CtlNumber = 0
         If blnIsMySql = False Then
-            strSql = "Select * From " & strTableName & "  where AssesseeNo = " & lblAssesseeNo.Text & " And isnull(UpdationMode,'') Not IN ('Delete') " & _
+            strSql = "Select *, PeriodFrom As DateFrom, PeriodTo As DateTo, ID As SrNo From [" & strTableName & "]  where AssesseeNo = " & lblAssesseeNo.Text & " And isnull(UpdationMode,'') Not IN ('Delete') " & _
                                 " And ReturnType = '" & IIf(blnIsRevised = True, "Revised", "Original") & "' Order by SrNo"
         Else
-            strSql = "Select * From " & strTableName & "  where AssesseeNo = " & lblAssesseeNo.Text & " And ifnull(UpdationMode,'') Not IN ('Delete') " & _
+            strSql = "Select *, PeriodFrom As DateFrom, PeriodTo As DateTo, ID As SrNo From " & strTableName & "  where AssesseeNo = " & lblAssesseeNo.Text & " And ifnull(UpdationMode,'') Not IN ('Delete') " & _
                                 " And ReturnType = '" & IIf(blnIsRevised = True, "Revised", "Original") & "' Order by SrNo"
         End If
         tblNew = GetTable(strSql)

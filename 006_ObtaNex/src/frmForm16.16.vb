@@ -38,6 +38,11 @@ Partial Public Class frmForm16
         Dim strChallan, strTDS As String
         'Q1
         strChallan = ""
+        ' The 24Q quarter forms save their rows in the year's table (by Quarter, tagged to a challan of
+        ' TDS_ComputationChallan by TagedChallanID): each quarter reads them under the names used below.
+        Dim strYearTable As String = "TDS_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text
+        Dim strSaved As String = "(Select AssesseeNo, ReturnType, UpdationMode, EmployeeName, PAN, TagedChallanID As ChallanNo, TotalTDS As TotalTDSDeposited From " & IIf(blnIsMySql, "`" & strYearTable & "`", "[" & strYearTable & "]") & " Where Quarter='"
+        Dim strSavedChallan As String = "(Select AssesseeNo, ReturnType, ChallanID As SrNo, BSRCode, DateOfDeposit, ChallanNo, ModeOfDeposite As Mode From TDS_ComputationChallan) C"
         strTDS = ""
         ' Only the exact text "Revised" selects revised rows. Any other text, including blank,
         ' reads the Original return.
@@ -46,13 +51,11 @@ Partial Public Class frmForm16
         Else
             boolRevised = False
         End If
-        ' Table names come from the year combo with dashes turned into underscores. For example,
-        ' "2024-25" gives TDS_Form24QChallan_2024_25_Q1.
-        strChallan = "TDS_Form24QChallan_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
-        strTDS = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
+        strChallan = strSavedChallan
+        strTDS = strSaved & "Q1')"
         ' Only the deductee table's existence decides whether this quarter is read. When it is
         ' absent, the quarter adds no rows and raises no error.
-        If TaxPro_TDS.CheckTableExist(strTDS) Then
+        If TaxPro_TDS.CheckTableExist(strYearTable) Then
             ' The placeholder values and a blank PAN cannot identify the employee, so matching
             ' falls back to the stored name. Only this test trims and uppercases the input. The
             ' query compares the PAN as passed against the trimmed stored PAN, so a PAN with
@@ -196,9 +199,9 @@ Partial Public Class frmForm16
             Else
                 boolRevised = False
             End If
-            strChallan = "TDS_Form24QChallan_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
-            strTDS = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
-        If TaxPro_TDS.CheckTableExist(strTDS) Then
+            strChallan = strSavedChallan
+            strTDS = strSaved & "Q2')"
+        If TaxPro_TDS.CheckTableExist(strYearTable) Then
             If UCase(Trim(strPAN)) = "PANAPPLIED" Or UCase(Trim(strPAN)) = "PANNOTAVBL" Or UCase(Trim(strPAN)) = "PANINVALID" Or UCase(Trim(strPAN)) = "" Then
                 If blnIsMySql = False Then
                     strSQL = "Select A.ChallanNo as CNO , "
@@ -314,9 +317,9 @@ Partial Public Class frmForm16
             Else
                 boolRevised = False
             End If
-            strChallan = "TDS_Form24QChallan_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
-            strTDS = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
-        If TaxPro_TDS.CheckTableExist(strTDS) Then
+            strChallan = strSavedChallan
+            strTDS = strSaved & "Q3')"
+        If TaxPro_TDS.CheckTableExist(strYearTable) Then
             If UCase(Trim(strPAN)) = "PANAPPLIED" Or UCase(Trim(strPAN)) = "PANNOTAVBL" Or UCase(Trim(strPAN)) = "PANINVALID" Or UCase(Trim(strPAN)) = "" Then
                 If blnIsMySql = False Then
                     strSQL = "Select A.ChallanNo as CNO , "
@@ -432,9 +435,9 @@ Partial Public Class frmForm16
             Else
                 boolRevised = False
             End If
-            strChallan = "TDS_Form24QChallan_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
-            strTDS = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
-        If TaxPro_TDS.CheckTableExist(strTDS) Then
+            strChallan = strSavedChallan
+            strTDS = strSaved & "Q4')"
+        If TaxPro_TDS.CheckTableExist(strYearTable) Then
             If UCase(Trim(strPAN)) = "PANAPPLIED" Or UCase(Trim(strPAN)) = "PANNOTAVBL" Or UCase(Trim(strPAN)) = "PANINVALID" Or UCase(Trim(strPAN)) = "" Then
                 If blnIsMySql = False Then
                     strSQL = "Select A.ChallanNo as CNO , "

@@ -21,6 +21,11 @@ Partial Public Class frmForm16
         Dim strChallanTable As String = ""
         Dim strTableName As String = ""
         Dim Sql As String = ""
+        ' The 24Q quarter forms save their rows in the year's table (by Quarter, tagged to a challan of
+        ' TDS_ComputationChallan by TagedChallanID): each quarter reads them under the names used below.
+        Dim strYearTable As String = "TDS_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text
+        Dim strSaved As String = "(Select AssesseeNo, ReturnType, UpdationMode, EmployeeName, PAN, TagedChallanID As ChallanNo, TotalTDS As TotalTDSDeposited From " & IIf(blnIsMySql, "`" & strYearTable & "`", "[" & strYearTable & "]") & " Where Quarter='"
+        Dim strSavedChallan As String = "(Select AssesseeNo, ReturnType, ChallanID As SrNo, BSRCode, DateOfDeposit, ChallanNo, ModeOfDeposite As Mode From TDS_ComputationChallan) C"
 
         ' The delete runs first, so rerunning the import replaces the rows rather than adding a
         ' second copy. The key is AssesseeNo, AY, FormType and CertificateNo.
@@ -45,13 +50,10 @@ Partial Public Class frmForm16
             blnIsRevised = False
         End If
 
-        ' Table names come from the financial-year text with dashes turned into underscores, e.g.
-        ' "2024-25" gives TDS_Form24QChallan_2024_25_Q1 and TDS_Form24QTDS_2024_25_Q1.
-        strChallanTable = "TDS_Form24QChallan_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
-        strTableName = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
-        ' Only the TDS table is checked. The challan table of the same quarter must exist with it;
-        ' otherwise the query fails and control goes to L1.
-        If TaxPro_TDS.CheckTableExist(strTableName) Then
+        strChallanTable = strSavedChallan
+        strTableName = strSaved & "Q1')"
+        ' Only the year's table is checked.
+        If TaxPro_TDS.CheckTableExist(strYearTable) Then
 
             ' Blank PAN and the three placeholder values cannot identify the employee, so those
             ' rows are matched on the trimmed EmployeeName column instead. The test trims and
@@ -185,9 +187,9 @@ Partial Public Class frmForm16
             blnIsRevised = False
         End If
 
-        strChallanTable = "TDS_Form24QChallan_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
-        strTableName = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
-        If TaxPro_TDS.CheckTableExist(strTableName) Then
+        strChallanTable = strSavedChallan
+        strTableName = strSaved & "Q2')"
+        If TaxPro_TDS.CheckTableExist(strYearTable) Then
 
             ' The same placeholder rule as Q1 applies: these values and blank switch the match to
             ' employee name.
@@ -303,9 +305,9 @@ Partial Public Class frmForm16
             blnIsRevised = False
         End If
 
-        strChallanTable = "TDS_Form24QChallan_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
-        strTableName = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
-        If TaxPro_TDS.CheckTableExist(strTableName) Then
+        strChallanTable = strSavedChallan
+        strTableName = strSaved & "Q3')"
+        If TaxPro_TDS.CheckTableExist(strYearTable) Then
 
             ' The same placeholder rule as Q1 applies to match by name.
             If UCase(Trim(strPAN)) = "PANAPPLIED" Or UCase(Trim(strPAN)) = "PANNOTAVBL" Or UCase(Trim(strPAN)) = "PANINVALID" Or UCase(Trim(strPAN)) = "" Then
@@ -417,9 +419,9 @@ Partial Public Class frmForm16
             blnIsRevised = False
         End If
 
-        strChallanTable = "TDS_Form24QChallan_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
-        strTableName = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
-        If TaxPro_TDS.CheckTableExist(strTableName) Then
+        strChallanTable = strSavedChallan
+        strTableName = strSaved & "Q4')"
+        If TaxPro_TDS.CheckTableExist(strYearTable) Then
 
             ' The same placeholder rule as Q1 applies to match by name.
             If UCase(Trim(strPAN)) = "PANAPPLIED" Or UCase(Trim(strPAN)) = "PANNOTAVBL" Or UCase(Trim(strPAN)) = "PANINVALID" Or UCase(Trim(strPAN)) = "" Then

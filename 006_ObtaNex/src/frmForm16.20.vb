@@ -8,7 +8,7 @@ Partial Public Class frmForm16
 
     ''' <summary>
     ''' Rebuilds the four quarterly payment summary rows (Q1 to Q4) of one certificate from the
-    ''' filed 24Q quarter tables. The yearly deducted and deposited totals go back through the ByRef
+    ''' saved 24Q quarters. The yearly deducted and deposited totals go back through the ByRef
     ''' arguments.
     ''' </summary>
     Private Sub ImportPaymentSummary(ByVal strPAN As String, ByVal strEmployeeName As String, ByVal strCertNo As String, ByRef dblTotalTDSDeducted As Double, ByRef dblTotalTDSDeposited As Double)
@@ -16,6 +16,10 @@ Partial Public Class frmForm16
         Dim blnRevised As Boolean
         Dim strTableName As String = ""
         Dim strSql As String = ""
+        ' The 24Q quarter forms save their rows in the year's table, by Quarter, with the tax in TotalTDS:
+        ' each quarter reads them under the names used below.
+        Dim strYearTable As String = "TDS_SalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text
+        Dim strSaved As String = "(Select AssesseeNo, ReturnType, UpdationMode, EmployeeName, PAN, AmountPaid, TotalTDS As TotalTDSDeducted, TotalTDS As TotalTDSDeposited From " & IIf(blnIsMySql, "`" & strYearTable & "`", "[" & strYearTable & "]") & " Where Quarter='"
         Dim dr1 As DataRow
         ' Old rows are removed first, with the same filter as strReportSql. dtReport is therefore
         ' read empty, and the four rows added below are the only rows for this certificate after
@@ -46,17 +50,15 @@ Partial Public Class frmForm16
         Else
             blnRevised = False
         End If
-        ' The table is chosen by financial year and quarter, with "-" in cboFY replaced by "_".
-        ' For example, "A-B" gives TDS_Form24QTDS_A_B_Q1.
-        strTableName = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
+        strTableName = strSaved & "Q1') T"
         ' Amounts are zeroed first, so a missing table or no matching entries still produces a Q1
         ' row with zeros.
         dblTotalTDSDeductedQ1 = 0
         dblTotalTDSDeposQ1 = 0
 
         dblAmtPaidQ1 = 0
-        ' When the quarter's table does not exist, no query runs and this quarter counts as zero.
-        If CheckTableExist(strTableName) Then
+        ' When the year's table does not exist, no query runs and this quarter counts as zero.
+        If CheckTableExist(strYearTable) Then
             ' A blank PAN or one of these placeholder values cannot identify the employee, so
             ' entries are matched by trimmed employee name instead. The check ignores case and
             ' surrounding spaces.
@@ -109,12 +111,12 @@ Partial Public Class frmForm16
             blnRevised = False
         End If
         ' Same steps as Q1, using cboQ2 and the _Q2 table.
-        strTableName = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
+        strTableName = strSaved & "Q2') T"
         dblTotalTDSDeductedQ2 = 0
         dblTotalTDSDeposQ2 = 0
 
         dblAmtPaidQ2 = 0
-        If CheckTableExist(strTableName) Then
+        If CheckTableExist(strYearTable) Then
             If UCase(Trim(strPAN)) = "PANAPPLIED" Or UCase(Trim(strPAN)) = "PANNOTAVBL" Or UCase(Trim(strPAN)) = "PANINVALID" Or UCase(Trim(strPAN)) = "" Then
                 If blnIsMySql = False Then
                     strSql = "Select Sum(AmountPaid) as AmtPaid , Sum(TotalTDSDeducted)as TotalTaxDeducted, sum(TotalTDSDeposited) As TotalTaxDeposited From " & strTableName & "  Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' And Isnull(UpdationMode,'') <> 'Delete'" & " And LTrim(RTrim(EmployeeName)) = '" & Replace(strEmployeeName, "'", "''") & "'"
@@ -157,12 +159,12 @@ Partial Public Class frmForm16
             blnRevised = False
         End If
         ' Same steps as Q1, using cboQ3 and the _Q3 table.
-        strTableName = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
+        strTableName = strSaved & "Q3') T"
         dblTotalTDSDeductedQ3 = 0
         dblTotalTDSDeposQ3 = 0
 
         dblAmtPaidQ3 = 0
-        If CheckTableExist(strTableName) Then
+        If CheckTableExist(strYearTable) Then
             If UCase(Trim(strPAN)) = "PANAPPLIED" Or UCase(Trim(strPAN)) = "PANNOTAVBL" Or UCase(Trim(strPAN)) = "PANINVALID" Or UCase(Trim(strPAN)) = "" Then
                 If blnIsMySql = False Then
                     strSql = "Select Sum(AmountPaid) as AmtPaid , Sum(TotalTDSDeducted)as TotalTaxDeducted, sum(TotalTDSDeposited) As TotalTaxDeposited From " & strTableName & "  Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' And Isnull(UpdationMode,'') <> 'Delete'" & " And LTrim(RTrim(EmployeeName)) = '" & Replace(strEmployeeName, "'", "''") & "'"
@@ -204,12 +206,12 @@ Partial Public Class frmForm16
             blnRevised = False
         End If
         ' Same steps as Q1, using cboQ4 and the _Q4 table.
-        strTableName = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
+        strTableName = strSaved & "Q4') T"
         dblTotalTDSDeductedQ4 = 0
         dblTotalTDSDeposQ4 = 0
 
         dblAmtPaidQ4 = 0
-        If CheckTableExist(strTableName) Then
+        If CheckTableExist(strYearTable) Then
             If UCase(Trim(strPAN)) = "PANAPPLIED" Or UCase(Trim(strPAN)) = "PANNOTAVBL" Or UCase(Trim(strPAN)) = "PANINVALID" Or UCase(Trim(strPAN)) = "" Then
                 If blnIsMySql = False Then
                     strSql = "Select Sum(AmountPaid) as AmtPaid , Sum(TotalTDSDeducted)as TotalTaxDeducted, sum(TotalTDSDeposited) As TotalTaxDeposited From " & strTableName & "  Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' And Isnull(UpdationMode,'') <> 'Delete'" & " And LTrim(RTrim(EmployeeName)) = '" & Replace(strEmployeeName, "'", "''") & "'"

@@ -44,7 +44,13 @@ Partial Public Class frmForm16
         Dim strAY24Q4 As String
 
         strAY24Q4 = CStr(Val(txtAY.Text.Substring(0, 4)) - 1) & "-" & txtAY.Text.Substring(0, 4)
-        strFn24Q4 = "TDS_Form24QSalary_" & strAY24Q4.Replace("-", "_")
+        ' The 24Q Q4 annual salary computation (F12) saves the year's table, on MySQL named with "_" for "-";
+        ' its columns are read below under the annexure's names (totals as the computation route adds them).
+        strFn24Q4 = "TDS_AnnualSalaryTDSTransaction_" & IIf(blnIsMySql, strAY24Q4.Replace("-", "_"), strAY24Q4)
+        Dim strAnnual As String = ", SalaryAndAllow As SalaryA, Perquisites As SalaryB, ProfitInLieu As SalaryC, CurrEmplrTaxableAmt As CurrEmplrTaxableIncome, PrevEmplrTaxableAmt As PrevEmplrTaxableIncome, " &
+            "TotalSalaryIncome As TotalSalary, EntertainmentTax As Ded16ii, ProfTax As Ded16iii, StandDeduction16ia As Ded16ia, COALESCE(EntertainmentTax,0)+COALESCE(ProfTax,0)+COALESCE(StandDeduction16ia,0) As TotalDed16, " &
+            "COALESCE(TotalSalaryIncome,0)-(COALESCE(EntertainmentTax,0)+COALESCE(ProfTax,0)+COALESCE(StandDeduction16ia,0)) As IncomeChargeableSalary, GrossTotalIncome As GrossIncome, DedChapVIA As DedOtherVIA, " &
+            "COALESCE(Ded80CCE,0)+COALESCE(Ded80CCG,0)+COALESCE(DedChapVIA,0) As TotalDedVIA, TaxAfterRebate As IncomeTaxAfterRebate, TaxAfterRelief As NetTaxPayable, TDSPrevEmployer As PrevEmplrTDS, ID As SrNo"
 
         ' Exits before anything is deleted, so a missing return table leaves the existing
         ' certificate data untouched.
@@ -88,20 +94,20 @@ Partial Public Class frmForm16
         ' on the trimmed employee name instead.
         If strPAN = "PANAPPLIED" Or strPAN = "PANNOTAVBL" Or strPAN = "PANINVALID" Or strPAN = "" Then
             If blnIsMySql = False Then
-                strSQL = "Select * From " & strFn24Q4 & "  where AssesseeNo = " & strAssesseeNoSql & " And Isnull(UpdationMode,'') Not IN" &
+                strSQL = "Select *" & strAnnual & " From [" & strFn24Q4 & "]  where AssesseeNo = " & strAssesseeNoSql & " And Isnull(UpdationMode,'') Not IN" &
                     " ('Delete','')   And ReturnType = 'Revised' And LTRIM(RTRIM(EmployeeName)) ='" & strEmployeeNameSql & "'"
             Else
-                strSQL = "Select * From " & strFn24Q4 & "  where AssesseeNo = " & strAssesseeNoSql & " And Ifnull(UpdationMode,'') Not IN" &
+                strSQL = "Select *" & strAnnual & " From " & strFn24Q4 & "  where AssesseeNo = " & strAssesseeNoSql & " And Ifnull(UpdationMode,'') Not IN" &
                     " ('Delete','')   And ReturnType = 'Revised' And LTRIM(RTRIM(EmployeeName)) ='" & strEmployeeNameSql & "'"
             End If
 
 
         Else
             If blnIsMySql = False Then
-                strSQL = "Select * From " & strFn24Q4 & "  where AssesseeNo = " & strAssesseeNoSql & " And Isnull(UpdationMode,'') Not IN" &
+                strSQL = "Select *" & strAnnual & " From [" & strFn24Q4 & "]  where AssesseeNo = " & strAssesseeNoSql & " And Isnull(UpdationMode,'') Not IN" &
                      " ('Delete','')   And ReturnType = 'Revised' And LTRIM(RTRIM(PAN ))='" & strPANSql & "'"
             Else
-                strSQL = "Select * From " & strFn24Q4 & "  where AssesseeNo = " & strAssesseeNoSql & " And Ifnull(UpdationMode,'') Not IN" &
+                strSQL = "Select *" & strAnnual & " From " & strFn24Q4 & "  where AssesseeNo = " & strAssesseeNoSql & " And Ifnull(UpdationMode,'') Not IN" &
                      " ('Delete','')   And ReturnType = 'Revised' And LTRIM(RTRIM(PAN ))='" & strPANSql & "'"
             End If
 
@@ -131,19 +137,19 @@ Partial Public Class frmForm16
         intRecNo = 0
         If strPAN = "PANAPPLIED" Or strPAN = "PANNOTAVBL" Or strPAN = "PANINVALID" Or strPAN = "" Then
             If blnIsMySql = False Then
-                strSQL = "Select * From " & strFn24Q4 & "  where AssesseeNo = " & strAssesseeNoSql & " And Isnull(UpdationMode,'') Not IN" &
+                strSQL = "Select *" & strAnnual & " From [" & strFn24Q4 & "]  where AssesseeNo = " & strAssesseeNoSql & " And Isnull(UpdationMode,'') Not IN" &
                     " ('Delete')   And ReturnType = '" & IIf(blnRevised = True, "Revised", "Original") & "' And Ltrim(Rtrim(EmployeeName)) ='" & strEmployeeNameSql & "'"
             Else
-                strSQL = "Select * From " & strFn24Q4 & "  where AssesseeNo = " & strAssesseeNoSql & " And Ifnull(UpdationMode,'') Not IN" &
+                strSQL = "Select *" & strAnnual & " From " & strFn24Q4 & "  where AssesseeNo = " & strAssesseeNoSql & " And Ifnull(UpdationMode,'') Not IN" &
                     " ('Delete')   And ReturnType = '" & IIf(blnRevised = True, "Revised", "Original") & "' And Ltrim(Rtrim(EmployeeName)) ='" & strEmployeeNameSql & "'"
 
             End If
         Else
             If blnIsMySql = False Then
-                strSQL = "Select * From " & strFn24Q4 & "  where AssesseeNo = " & strAssesseeNoSql & " And Isnull(UpdationMode,'') Not IN " &
+                strSQL = "Select *" & strAnnual & " From [" & strFn24Q4 & "]  where AssesseeNo = " & strAssesseeNoSql & " And Isnull(UpdationMode,'') Not IN " &
                 "('Delete')   And ReturnType = '" & IIf(blnRevised = True, "Revised", "Original") & "' And LTrim(RTrim(PAN)) ='" & strPANSql & "'"
             Else
-                strSQL = "Select * From " & strFn24Q4 & "  where AssesseeNo = " & strAssesseeNoSql & " And Ifnull(UpdationMode,'') Not IN " &
+                strSQL = "Select *" & strAnnual & " From " & strFn24Q4 & "  where AssesseeNo = " & strAssesseeNoSql & " And Ifnull(UpdationMode,'') Not IN " &
                 "('Delete')   And ReturnType = '" & IIf(blnRevised = True, "Revised", "Original") & "' And LTrim(RTrim(PAN)) ='" & strPANSql & "'"
 
             End If

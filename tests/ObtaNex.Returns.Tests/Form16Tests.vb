@@ -1,19 +1,34 @@
-' Form 16 from the software's data (main menu): certificates generated from a saved 24Q fourth-quarter
-' salary annexure, with Part B from its figures, and previewed through the report stand-in.
+' Form 16 from the software's data (main menu): certificates generated from a 24Q return saved through
+' 006's forms (the fourth quarter's salary row and challan from the client list, its annual salary
+' computation F12/F5), Part B from the computation, the tax and challan from the quarter, and previewed
+' through the report stand-in.
 Public Class Form16Tests
     <Fact>
     Public Sub Form16_GeneratedFromThe24QSalaryAnnexureAndPreviewed()
         Dim no = NewAssessee()
-        Dim fy = Ui.Run(Function() Field(Of ComboBox)(List(), "cboFY").Text)
-        ' The year's 24Q salary annexure as the return keeps it: one employee for the whole year.
-        Dim salary = "TDS_Form24QSalary_" & fy.Replace("-", "_")
-        Dim amounts = {"SalaryA", "SalaryB", "SalaryC", "Allow10", "CurrEmplrTaxableIncome", "PrevEmplrTaxableIncome", "TotalSalary", "Ded16ia", "Ded16ii", "Ded16iii", "TotalDed16",
-                       "IncomeChargeableSalary", "OtherIncome", "GrossIncome", "Ded80CCE", "Ded80CCG", "DedOtherVIA", "TotalDedVIA", "TotalTaxableIncome", "IncomeTaxAfterRebate",
-                       "Rebate87A", "Surcharge", "EduCess", "Relief89", "NetTaxPayable", "PrevEmplrTDS", "TotalTDS"}
-        Sql("Create Table If Not Exists " & salary & " (AssesseeNo bigint, ReturnType varchar(20), UpdationMode varchar(10), SrNo int, EmployeeName varchar(75), PAN varchar(10), DateFrom varchar(10), DateTo varchar(10), " &
-            String.Join(", ", amounts.Select(Function(a) a & " double")) & ")")
-        Sql("Insert Into " & salary & " (AssesseeNo, ReturnType, SrNo, EmployeeName, PAN, SalaryA, CurrEmplrTaxableIncome, TotalSalary, Ded16ia, TotalDed16, IncomeChargeableSalary, GrossIncome, TotalTaxableIncome, IncomeTaxAfterRebate, NetTaxPayable, TotalTDS) " &
-            "Values (" & no & ", 'Original', 1, 'EMPLOYEE ONE', 'AAAPE1234E', 900000, 900000, 900000, 50000, 50000, 850000, 850000, 850000, 57500, 59800, 59800)")
+        Dim q4 = SaveQuarter("lbl24Q4_Click", "frmSalaryTDSComputation", 2500,
+                             Sub(sheet, year)
+                                 sheet.Cells(2, 1).Value = "EMPLOYEE ONE"
+                                 sheet.Cells(2, 5).Value = "AAAPE1234E"
+                                 sheet.Cells(0, 1).Value = "15/01/" & year.Substring(5, 4)
+                                 sheet.Cells(1, 1).Value = "15/01/" & year.Substring(5, 4)
+                                 sheet.Cells(4, 1).Value = "192A"
+                                 sheet.Cells(5, 1).Value = 900000
+                                 sheet.Cells(2, 3).Value = 2500
+                             End Sub)
+        Ui.Run(Sub() Click(q4, "btnF12_Click"))
+        Dim annual = OpenForm("frmAnnualSalaryComputationFY1819")
+        Dim fy = Ui.Run(Function() Field(Of Control)(annual, "lblFY").Text)
+        Ui.Run(Sub()
+                   Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(annual, "sprEntry_Sheet1")
+                   sheet.Cells(0, 1).Value = "EMPLOYEE ONE"
+                   sheet.Cells(1, 1).Value = "Others"
+                   sheet.Cells(2, 1).Value = "AAAPE1234E"
+                   sheet.Cells(4, 1).Value = "01/04/" & fy.Substring(0, 4)
+                   sheet.Cells(5, 1).Value = "31/03/" & fy.Substring(5, 4)
+                   sheet.Cells(6, 1).Value = 900000
+                   Click(annual, "btnF5_Click")
+               End Sub)
         Ui.Messages.Clear()
         Ui.Run(Sub() Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form16FY1819ToolStripMenuItem7").PerformClick())
         Dim f = OpenForm("frmForm16")
@@ -24,6 +39,8 @@ Public Class Form16Tests
         Assert.True(Ui.Messages.Contains("Certificate Generate Successfully"), String.Join(" | ", Ui.Messages))
         Assert.Equal("EMPLOYEE ONE", CStr(Sql("Select DeducteeName From TDS_TRACES_Certificate_Info_16 Where AssesseeNo=" & no & " And FormType='16-24Q'")))
         Assert.Equal("900000", CStr(Sql("Select TotalGrossSalary From TDS_TRACES_Form_16_PartB Where AssesseeNo=" & no & " And FormType='16-24Q'")))
+        Assert.Equal("2500", CStr(Sql("Select TotalTDSDeposited From TDS_TRACES_Certificate_Info_16 Where AssesseeNo=" & no & " And FormType='16-24Q'")))
+        Assert.Equal("0510001", CStr(Sql("Select BankBranchBSRCode From TDS_TRACES_AnnexureII_TDS_Details_16 Where AssesseeNo=" & no & " And FormType='16-24Q'")))
         Ui.Messages.Clear()
         Dim shown = Ui.Run(Function()
                                Click(f, "btnPreview_Click")
