@@ -37,10 +37,14 @@ Partial Public Class frmForm131_16A
         tblPAN = GetTable(strSQL)
 
 
-        Dim tblSource As String = "TDS_Form140_26QTDS_" & TaxPro_TDS.strTaxYear & "_" & cboQuarter.Text
-        Dim tblChallanSource As String = "TDS140_Form26QChallan_" & TaxPro_TDS.strTaxYear & "_" & cboQuarter.Text
+        ' The 26Q return keeps the quarter's rows in the year's table (001's Form 140, 006's 26Q form,
+        ' which names it with the year as shown) and its challans in TDS_ComputationChallan; both
+        ' are read under the column names the statements below use.
+        Dim tblYear As String = If(Me.GetType.Namespace = "ObtaNex", "TDS_NonSalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text, "TDSForm140_NonSalaryTDSTransaction_" & TaxPro_TDS.strTaxYear)
+        Dim tblSource As String = "(Select AssesseeNo, ReturnType, UpdationMode, DeducteeName As DudecteeName, PAN As DudecteePAN, TotalTDS As TotalTaxDeducted, TotalTDS As TotalTaxDeposited, AmountPaid As AmountOfPayment, TDSSection As SectionCode, PaymentDate As DateOfCredit, TagedChallanID As ChallanRowNo From " & If(blnIsMySql, "`" & tblYear & "`", "[" & tblYear & "]") & " Where Quarter = '" & cboQuarter.Text & "')"
+        Dim tblChallanSource As String = "(Select AssesseeNo, ReturnType, ChallanID As SrNo, BSRCode As BankBranchCodeReceiptNo, DateOfDeposit As DateOfChallan, ChallanNo As ChallanDDOSNo, ModeOfDeposite As ModeOfDeposit From TDS_ComputationChallan) C"
 
-        If CheckTableExist(tblSource) = False Then
+        If CheckTableExist(tblYear) = False Then
 
             MsgBox("TDS Data Not Present for the Selected Quarter of the AY", vbInformation)
 
@@ -177,13 +181,13 @@ Partial Public Class frmForm131_16A
 
             If blnIsMySql = False Then
 
-                strSQL = "Select Distinct DudecteeName, DudecteePAN From " & tblSource & "  Where AssesseeNo = " & lblAssesseeNo.Text & "  AND DudecteePAN" & _
+                strSQL = "Select Distinct DudecteeName, DudecteePAN From " & tblSource & " T  Where AssesseeNo = " & lblAssesseeNo.Text & "  AND DudecteePAN" & _
                             " Not IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID')  And isnull(UpdationMode,'') Not IN ('Delete') " & _
                             " And ReturnType = '" & IIf(blnRevised = True, "Revised", "Original") & "' Order By DudecteePAN"
 
             Else
 
-                strSQL = "Select Distinct DudecteeName, DudecteePAN From " & tblSource & "  Where AssesseeNo = " & lblAssesseeNo.Text & "  AND DudecteePAN" & _
+                strSQL = "Select Distinct DudecteeName, DudecteePAN From " & tblSource & " T  Where AssesseeNo = " & lblAssesseeNo.Text & "  AND DudecteePAN" & _
                             " Not IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID')  And ifnull(UpdationMode,'') Not IN ('Delete') " & _
                             " And ReturnType = '" & IIf(blnRevised = True, "Revised", "Original") & "' Order By DudecteePAN"
 
@@ -301,7 +305,7 @@ Partial Public Class frmForm131_16A
                     If blnIsMySql = False Then
                         Dim TDS, STAX As Double
 
-                        strSQL = "Select Sum(TotalTaxDeducted)as TotalTaxDeducted, sum(TotalTaxDeposited) As TotalTaxDeposited From " & tblSource & "  Where AssesseeNo = " & lblAssesseeNo.Text & "  And ReturnType = '" & IIf(blnRevised = True, "Revised", "Original") & "' And isnull(UpdationMode,'') <> 'Delete'" & _
+                        strSQL = "Select Sum(TotalTaxDeducted)as TotalTaxDeducted, sum(TotalTaxDeposited) As TotalTaxDeposited From " & tblSource & " T  Where AssesseeNo = " & lblAssesseeNo.Text & "  And ReturnType = '" & IIf(blnRevised = True, "Revised", "Original") & "' And isnull(UpdationMode,'') <> 'Delete'" & _
                         " And DudecteePAN = '" & Replace(strDeducteePAN, "'", "''") & "'"
 
                         rsT1 = GetReader(strSQL)
@@ -318,7 +322,7 @@ Partial Public Class frmForm131_16A
 
                     Else
 
-                        strSQL = "Select Sum(TotalTaxDeducted)as TotalTaxDeducted, sum(TotalTaxDeposited) As TotalTaxDeposited From " & tblSource & "  Where AssesseeNo = " & lblAssesseeNo.Text & "  And ReturnType = '" & IIf(blnRevised = True, "Revised", "Original") & "' And ifnull(UpdationMode,'') <> 'Delete'" & _
+                        strSQL = "Select Sum(TotalTaxDeducted)as TotalTaxDeducted, sum(TotalTaxDeposited) As TotalTaxDeposited From " & tblSource & " T  Where AssesseeNo = " & lblAssesseeNo.Text & "  And ReturnType = '" & IIf(blnRevised = True, "Revised", "Original") & "' And ifnull(UpdationMode,'') <> 'Delete'" & _
                        " And DudecteePAN = '" & Replace(strDeducteePAN, "'", "''") & "'"
 
                         rsT2 = GetReaderMysql(strSQL)
@@ -578,13 +582,13 @@ Partial Public Class frmForm131_16A
 
             If blnIsMySql = False Then
 
-                strSQL = "Select Distinct DudecteeName, DudecteePAN From " & tblSource & "  Where AssesseeNo = " & lblAssesseeNo.Text & "  And ReturnType = '" & IIf(blnRevised = True, "Revised", "Original") & "' And Isnull(UpdationMode,'') Not IN ('Delete') " & _
+                strSQL = "Select Distinct DudecteeName, DudecteePAN From " & tblSource & " T  Where AssesseeNo = " & lblAssesseeNo.Text & "  And ReturnType = '" & IIf(blnRevised = True, "Revised", "Original") & "' And Isnull(UpdationMode,'') Not IN ('Delete') " & _
                               " AND DudecteePAN" & _
                         " IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID') Order By DudecteeName"
 
             Else
 
-                strSQL = "Select Distinct DudecteeName, DudecteePAN From " & tblSource & "  Where AssesseeNo = " & lblAssesseeNo.Text & "  And ReturnType = '" & IIf(blnRevised = True, "Revised", "Original") & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
+                strSQL = "Select Distinct DudecteeName, DudecteePAN From " & tblSource & " T  Where AssesseeNo = " & lblAssesseeNo.Text & "  And ReturnType = '" & IIf(blnRevised = True, "Revised", "Original") & "' And Ifnull(UpdationMode,'') Not IN ('Delete') " & _
                           " AND DudecteePAN" & _
                     " IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID') Order By DudecteeName"
 
@@ -654,7 +658,7 @@ Partial Public Class frmForm131_16A
 
                         Dim TDS, STAX As Double
 
-                        strSQL = "Select Sum(TotalTaxDeducted)as TotalTaxDeducted, sum(TotalTaxDeposited) As TotalTaxDeposited From " & tblSource & "  Where AssesseeNo = " & lblAssesseeNo.Text & "  And ReturnType = '" & IIf(blnRevised = True, "Revised", "Original") & "' And Isnull(UpdationMode,'') <> 'Delete'" & _
+                        strSQL = "Select Sum(TotalTaxDeducted)as TotalTaxDeducted, sum(TotalTaxDeposited) As TotalTaxDeposited From " & tblSource & " T  Where AssesseeNo = " & lblAssesseeNo.Text & "  And ReturnType = '" & IIf(blnRevised = True, "Revised", "Original") & "' And Isnull(UpdationMode,'') <> 'Delete'" & _
                            " And DudecteeName = '" & Replace(strDeducteeName, "'", "''") & "'"
 
                         rsNew1 = GetReader(strSQL)
@@ -675,7 +679,7 @@ Partial Public Class frmForm131_16A
 
                         Dim TDS, STAX As Double
 
-                        strSQL = "Select Sum(TotalTaxDeducted)as TotalTaxDeducted, sum(TotalTaxDeposited) As TotalTaxDeposited From " & tblSource & "  Where AssesseeNo = " & lblAssesseeNo.Text & "  And ReturnType = '" & IIf(blnRevised = True, "Revised", "Original") & "' And Ifnull(UpdationMode,'') <> 'Delete'" & _
+                        strSQL = "Select Sum(TotalTaxDeducted)as TotalTaxDeducted, sum(TotalTaxDeposited) As TotalTaxDeposited From " & tblSource & " T  Where AssesseeNo = " & lblAssesseeNo.Text & "  And ReturnType = '" & IIf(blnRevised = True, "Revised", "Original") & "' And Ifnull(UpdationMode,'') <> 'Delete'" & _
                             " And DudecteeName = '" & Replace(strDeducteeName, "'", "''") & "'"
 
                         rsNew2 = GetReaderMysql(strSQL)

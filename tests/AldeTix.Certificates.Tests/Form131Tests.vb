@@ -3,30 +3,36 @@
 ' listed in the register, which exports. The two forms share these steps.
 Public Class Form131Tests
     <Fact>
-    Public Sub Form131_GeneratedPreviewedExportedAndRegistered()
-        QuarterCertificate("TDSForm140_NonSalaryTDSTransaction_2026_2027", "Form16ASoftwareToolStripMenuItem", "frmForm131_16A", "TDS_Form16A",
-                           "SUPPLIER ONE", "AAAPS1234S", "94C", "Contractor-94C")
+    Public Sub Form131_FromForm140_GeneratedPreviewedExportedAndRegistered()
+        Dim no = Steps.Selected()
+        ' The Q1 return entered through Form 140 with a challan prepared for its row.
+        Returns.Clear(no)
+        Returns.PrepareChallan(Returns.Form140(50000))
+        Deductor.CloseChildren()
+        QuarterCertificate(no, "Form16ASoftwareToolStripMenuItem", "frmForm131_16A", "rad26Q", "TDS_Form16A", "SUPPLIER ONE", "AAAPS1234S")
+        ' The row's challan reaches the certificate's annexure.
+        Assert.Equal("1000", CStr(Sql("Select Sum(TotalTaxDeposited) From TDS_Form16A_AnnexureII Where AssesseeNo=" & no & " And Quarter='Quarter-1'")))
     End Sub
 
     <Fact>
     Public Sub Form133_GeneratedPreviewedExportedAndRegistered()
-        QuarterCertificate("TDSForm143_NonSalaryTCSTransaction_2026_2027", "Form27DToolStripMenuItem", "frmForm133_27D", "TDS_Form27D",
-                           "BUYER ONE", "AAAPB1234B", "6CE", "206C")
-    End Sub
-
-    Private Shared Sub QuarterCertificate(table As String, menuItem As String, formName As String, certificates As String,
-                                          name As String, pan As String, secCode As String, section As String)
         Dim no = Steps.Selected()
+        Const table = "TDSForm143_NonSalaryTCSTransaction_2026_2027"
         Sql("Delete From " & table & " Where AssesseeNo=" & no)
         ' The row the return form saves for a deductee (its columns and values, as its save writes them).
         Sql("Insert Into " & table & " (AssesseeNo, Quarter, ReturnType, DeducteeName, PAN, PaymentDate, AmountPaid, TotalTDS, ReturnSecCode, TDSSection) Values (" &
-            no & ", 'Q1', 'Original', '" & name & "', '" & pan & "', '15/05/2026', '50000', '1000', '" & secCode & "', '" & section & "')")
+            no & ", 'Q1', 'Original', 'BUYER ONE', 'AAAPB1234B', '15/05/2026', '50000', '1000', '6CE', '206C')")
+        QuarterCertificate(no, "Form27DToolStripMenuItem", "frmForm133_27D", "radCorporate", "TDS_Form27D", "BUYER ONE", "AAAPB1234B")
+    End Sub
+
+    Private Shared Sub QuarterCertificate(no As Long, menuItem As String, formName As String, route As String, certificates As String,
+                                          name As String, pan As String)
         Ui.Messages.Clear()
         Dim f As Form = Nothing
         Ui.Run(Sub()
                    Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), menuItem).PerformClick()
                    f = Deductor.Child(formName)
-                   Assert.True(Ctl(Of RadioButton)(f, "radCorporate").Checked)
+                   Ctl(Of RadioButton)(f, route).Checked = True
                    Ctl(Of ComboBox)(f, "cboQuarter").SelectedIndex = 0
                    Ctl(Of TextBox)(f, "txtReceiptNumber").Text = "QQRRSSTT"
                    Ctl(Of Button)(f, "btnGenerateCertificate").PerformClick()
