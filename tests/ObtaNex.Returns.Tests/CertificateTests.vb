@@ -1,7 +1,8 @@
 ' Certificates from the software's data: Form 27D (TCS) generated from a 27EQ collection saved in the
 ' TCS computation (its F11), previewed through the report stand-in; the bulk PDF export is held back
 ' in the unlicensed demo with the form's message. Also from the 27EQ return itself (Form 27D, From
-' 27EQ): its collections and challans as the return form saved them. Certificates prepared by hand
+' 27EQ): its collections and challans as the return form saved them; Form 16A likewise from the 26Q
+' return (From 140(26Q)). Certificates prepared by hand
 ' are saved apart and previewed together.
 Public Class CertificateTests
     <Fact>
@@ -70,6 +71,26 @@ Public Class CertificateTests
         Assert.Equal("1000", CStr(Sql("Select TotalTaxDeducted From TDS_Form27D Where AssesseeNo=" & no & " And CertificateGeneratedFrom='27EQ'")))
         Assert.Equal("100000", CStr(Sql("Select AmountPaid From TDS_Form27D_PaymentSummary" & where)))
         Assert.Equal("0510001", CStr(Sql("Select BankBranchCode From TDS_Form27D_AnnexureII" & where)))
+    End Sub
+
+    <Fact>
+    Public Sub Form16A_GeneratedFromThe26QReturn()
+        Dim no = NewAssessee()
+        Save26QQuarter()
+        ' Form 16A (main menu), from the 26Q return (From 140(26Q)) of the first quarter.
+        Ui.Run(Sub() Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form16ASoftwareToolStripMenuItem").PerformClick())
+        Dim f = OpenForm("frmForm131_16A")
+        Ui.Messages.Clear()
+        LeavingInputBoxes(Sub()
+                              Field(Of RadioButton)(f, "rad26Q").Checked = True
+                              Field(Of ComboBox)(f, "cboQuarter").Text = "Q1"
+                              Field(Of Control)(f, "txtReceiptNumber").Text = "123456789012345"
+                              Click(f, "btnGenerateCertificate_Click")
+                          End Sub)
+        Dim where = " Where AssesseeNo=" & no & " And CertificateID=(Select CertificateID From TDS_Form16A Where AssesseeNo=" & no & " And CertificateGeneratedFrom='26Q')"
+        Assert.True("7500" = CStr(Sql("Select TotalTaxDeducted From TDS_Form16A Where AssesseeNo=" & no & " And CertificateGeneratedFrom='26Q'")), String.Join(" | ", Ui.Messages))
+        Assert.Equal("80000", CStr(Sql("Select Sum(AmountPaid) From TDS_Form16A_PaymentSummary" & where)))
+        Assert.Equal("0510001", CStr(Sql("Select BankBranchCode From TDS_Form16A_AnnexureII" & where)))
     End Sub
 
     <Fact>
