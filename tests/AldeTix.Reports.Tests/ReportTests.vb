@@ -1,6 +1,6 @@
 ' Reports from saved data, opened from their menu items: the deductor selected in the client list,
-' its return as the return-file list saves it (TDS_ReturnDetails) and a Form 140 deductee row
-' tagged to its challan as the return form and challan screen save them.
+' its return as the return-file list saves it (TDS_ReturnDetails) and Form 140 deductee rows
+' tagged to their challan, entered through the return form.
 Imports FarPoint.Win.Spread
 
 Public Class ReportTests
@@ -137,15 +137,13 @@ Public Class ReportTests
         End Try
     End Sub
 
-    ''' <summary>A challan and two Form 140 deductee rows tagged to it, as the return form and challan screen save them.</summary>
+    ''' <summary>Two Form 140 deductee rows saved through the return and a challan prepared for them, its deposit typed into the challan grid and saved.</summary>
     Private Shared Sub TaggedChallan(no As Long)
-        Dim table = "TDSForm140_NonSalaryTDSTransaction_2026_2027"
-        Sql("Delete From TDS_ComputationChallan Where AssesseeNo=" & no)
-        Sql("Delete From " & table & " Where AssesseeNo=" & no)
-        Dim challan = CLng(Sql("Insert Into TDS_ComputationChallan (AssesseeNo,FY,ReturnType,TDSSection,DateOfDeposit,ChallanNo,BSRCode,TDS,TotalTaxDeposited) Values (" & no & ",'" & FY & "','Original','94C','07/06/2026','00017','0510308','1500','1500'); Select Last_Insert_Id()"))
-        For Each amount In {"50000", "25000"}
-            Sql("Insert Into " & table & " (AssesseeNo,Quarter,ReturnType,DeducteeName,PAN,TDSSection,PaymentDate,AmountPaid,TDS,TotalTDS,TagedChallanID,ChallanStatus) Values (" & no & ",'Q1','Original','SUPPLIER ONE','AAAPS1234S','94C','15/05/2026','" & amount & "','" & CInt(amount) \ 50 & "','" & CInt(amount) \ 50 & "'," & challan & ",'PreparedOrPaid')")
-        Next
+        Returns.Clear(no)
+        Dim f = Returns.Form140(50000, 25000)
+        Returns.PrepareChallan(f)
+        Ui.Run(Sub() Challans.Enter(f, "94C", 1500, "07/06/2026"))
+        Deductor.CloseChildren()
     End Sub
 
     <Fact>
@@ -164,7 +162,7 @@ Public Class ReportTests
                                   Return {Texts(sheet, 0), Texts(sheet, 1)}
                               End Function)
             Assert.True("94C" = rows(0)(0), String.Join(" | ", Ui.Messages))
-            Assert.Equal({"07/06/2026", "00017", "", "0510308"}, rows(0).Skip(1).Take(4))
+            Assert.Equal({"07/06/2026", "12345", "0", "0510308"}, rows(0).Skip(1).Take(4))
             Assert.Equal("Total", rows(1)(0))
             Assert.Equal(1500.0, CDbl(rows(1)(11)))
         Finally
