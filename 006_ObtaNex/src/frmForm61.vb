@@ -108,20 +108,16 @@ ErrHandler:
     Private Function Form61Adapter() As Object
         Const Sql As String = "Select * From TDS_Form61 Where AssesseeNo=@AssesseeNo And FY=@FY And Period=@Period"
         DataGateway.CheckDatabaseConnection()
+        Dim cmd As Object = If(blnIsMySql, CObj(New MySqlCommand(Sql, cnTPTDSMySql)), New SqlCommand(Sql, cnTPTDS))
+        cmd.Parameters.AddWithValue("@AssesseeNo", Val(lblAssesseeNo.Text))
+        cmd.Parameters.AddWithValue("@FY", lblFY.Text)
+        cmd.Parameters.AddWithValue("@Period", cboPeriod.Text)
         If blnIsMySql Then
-            Dim cmd As New MySqlCommand(Sql, cnTPTDSMySql)
-            cmd.Parameters.AddWithValue("@AssesseeNo", Val(lblAssesseeNo.Text))
-            cmd.Parameters.AddWithValue("@FY", lblFY.Text)
-            cmd.Parameters.AddWithValue("@Period", cboPeriod.Text)
-            Dim adp As New MySqlDataAdapter(cmd)
+            Dim adp As New MySqlDataAdapter(CType(cmd, MySqlCommand))
             Dim cb As New MySqlCommandBuilder(adp)
             Return adp
         Else
-            Dim cmd As New SqlCommand(Sql, cnTPTDS)
-            cmd.Parameters.AddWithValue("@AssesseeNo", Val(lblAssesseeNo.Text))
-            cmd.Parameters.AddWithValue("@FY", lblFY.Text)
-            cmd.Parameters.AddWithValue("@Period", cboPeriod.Text)
-            Dim adp As New SqlDataAdapter(cmd)
+            Dim adp As New SqlDataAdapter(CType(cmd, SqlCommand))
             Dim cb As New SqlCommandBuilder(adp)
             Return adp
         End If
@@ -129,6 +125,17 @@ ErrHandler:
 
     Private Sub btnPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPrint.Click
         On Error GoTo ErrHandler
+        LoadReport61()
+        frmPrint.Show()
+L0:
+        Exit Sub
+ErrHandler:
+        MsgBox("Error at frmForm61: btnPrint_Click " & vbCrLf & Err.Description, MsgBoxStyle.Information)
+        Resume L0
+    End Sub
+
+    ''' <summary>Form 61's report with this statement's fields and the margins shown (kept when changed).</summary>
+    Private Sub LoadReport61()
         If blnMarginCHange = True Then
             AddUpdateMargin("Form61", Val(txtLeft.Text), Val(txtTop.Text))
         End If
@@ -141,12 +148,6 @@ ErrHandler:
         PgMargin.leftMargin = Val(txtLeft.Text) * 56.7
         PgMargin.topMargin = Val(txtTop.Text) * 56.7
         ReportToView.PrintOptions.ApplyPageMargins(PgMargin)
-        frmPrint.Show()
-L0:
-        Exit Sub
-ErrHandler:
-        MsgBox("Error at frmForm61: btnPrint_Click " & vbCrLf & Err.Description, MsgBoxStyle.Information)
-        Resume L0
     End Sub
 
     Private Sub Populate61()
@@ -165,18 +166,7 @@ ErrHandler:
 
     Private Sub btnPreview_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPreview.Click
         On Error GoTo ErrHandler
-        If blnMarginCHange = True Then
-            AddUpdateMargin("Form61", Val(txtLeft.Text), Val(txtTop.Text))
-        End If
-        ReportToView = Nothing
-        ReportToView = New ReportDocument
-        ReportToView.Load(Application.StartupPath & "\Reports\Form61.rpt", OpenReportMethod.OpenReportByDefault)
-        Populate61()
-        ReportToView.PrintOptions.PaperSize = PaperSize.PaperA4
-        Dim PgMargin As PageMargins
-        PgMargin.leftMargin = Val(txtLeft.Text) * 56.7
-        PgMargin.topMargin = Val(txtTop.Text) * 56.7
-        ReportToView.PrintOptions.ApplyPageMargins(PgMargin)
+        LoadReport61()
         frmPreview.CrystalReportViewer1.ReportSource = ReportToView
         frmPreview.Show()
 L0:
