@@ -1,5 +1,6 @@
-' Form 12BA (perquisites statement, bulk): the employees of the saved annual salary computation
-' are filled in, saved, and previewed through the report, which exports to PDF.
+' Form 12BA (perquisites statement, bulk): the employees of the annual salary computation saved
+' through Form 138's Q4 salary annexure are filled in, saved, and previewed through the report,
+' which exports to PDF.
 Public Class Form12BATests
     Const Annual As String = "TDS_AnnualSalaryTDSTransactionNew_2026_2027"
 
@@ -7,8 +8,17 @@ Public Class Form12BATests
     Public Sub Statement_FilledFromComputationAndPreviewed()
         Dim no = Steps.Selected()
         Sql("Delete From " & Annual & " Where AssesseeNo=" & no)
-        Sql("Insert Into " & Annual & " (AssesseeNo, ReturnType, EmployeeName, PAN, SalaryAndAllow, Perquisites, ProfitInLieu, TDSCurrEmployer, Designation) Values (" &
-            no & ", 'Original', 'EMPLOYEE TWO', 'AAAPT1234T', '600000', '25000', '0', '12000', 'MANAGER')")
+        ' The employee's year saved through Form 138's Q4 salary annexure, with designation,
+        ' perquisites and the tax the employer deducted.
+        Dim annexure = SalaryReturns.Annexure("EMPLOYEE TWO", "AAAPT1234T", 600000)
+        Ui.Run(Sub()
+                   Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(annexure, "sprEntry_Sheet1")
+                   sheet.Cells(3, 1).Value = "MANAGER"
+                   sheet.Cells(7, 1).Value = 25000
+                   sheet.Cells(4, 5).Value = 12000
+                   Ctl(Of Button)(annexure, "btnF5").PerformClick()
+               End Sub)
+        Deductor.CloseChildren()
         Ui.Messages.Clear()
         Dim master = Ui.Run(Function()
                                 Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form12BAToolStripMenuItem").PerformClick()

@@ -8,14 +8,7 @@ Public Class Form130Tests
     <Fact>
     Public Sub Certificate_GeneratedPreviewedExportedAndRegistered()
         Dim no = Steps.Selected()
-        Sql("Delete From " & Annual & " Where AssesseeNo=" & no)
-        Sql("Delete From " & Quarterly & " Where AssesseeNo=" & no)
-        ' The employee's rows as the salary computation (frm138) saves them: the year's computation
-        ' and a quarter's salary payment with its tax.
-        Sql("Insert Into " & Annual & " (AssesseeNo, ReturnType, EmployeeName, PAN, PeriodFrom, PeriodTo) Values (" &
-            no & ", 'Original', 'EMPLOYEE ONE', 'AAAPE1234E', '01/04/2026', '31/03/2027')")
-        Sql("Insert Into " & Quarterly & " (AssesseeNo, Quarter, ReturnType, EmployeeName, PAN, AmountPaid, TotalTDS) Values (" &
-            no & ", 'Q1', 'Original', 'EMPLOYEE ONE', 'AAAPE1234E', '300000', '7000')")
+        EnterReturn(no)
         Ui.Messages.Clear()
         Dim f As Form = Nothing
         Ui.Run(Sub()
@@ -55,37 +48,7 @@ Public Class Form130Tests
     <Fact>
     Public Sub CertificateFrom24Q_TakesTheAnnexureAndTheQuarterSavedThroughForm138()
         Dim no = Steps.Selected()
-        Sql("Delete From " & Annual & " Where AssesseeNo=" & no)
-        Sql("Delete From " & Quarterly & " Where AssesseeNo=" & no)
-        ' The employee's Q1 salary row saved through Form 138, and the year's computation saved
-        ' through its Q4 salary annexure.
-        Ui.Run(Sub()
-                   Click(Ctl(Of Label)(DefaultForm("frmAssesseeIndex"), "lbl24Q1"))
-                   Dim q1 = Deductor.Child("frm138_SalaryTDSComputation")
-                   Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(q1, "sprEntry_Sheet1")
-                   sheet.Cells(2, 1).Value = "EMPLOYEE ONE"
-                   sheet.Cells(2, 5).Value = "AAAPE1234E"
-                   sheet.Cells(0, 1).Value = "30/04/2026"
-                   sheet.Cells(1, 1).Value = "30/04/2026"
-                   sheet.Cells(5, 1).Value = 300000
-                   sheet.Cells(1, 3).Value = 7000
-                   sheet.Cells(2, 3).Value = 7000
-                   sheet.Cells(5, 3).Value = 7000
-                   sheet.Cells(6, 3).Value = "Yes"
-                   Ctl(Of Button)(q1, "btnF5").PerformClick()
-                   Click(Ctl(Of Label)(DefaultForm("frmAssesseeIndex"), "lbl24Q4"))
-                   Ctl(Of Button)(Deductor.Child("frm138_SalaryTDSComputation"), "btnSalaryAnnexure").PerformClick()
-                   Dim annexure = Deductor.Child("frmAnnualSalaryComputationFY1819New")
-                   sheet = Field(Of FarPoint.Win.Spread.SheetView)(annexure, "sprEntry_Sheet1")
-                   sheet.Cells(0, 1).Value = "EMPLOYEE ONE"
-                   sheet.Cells(1, 1).Value = "G-Other"
-                   sheet.Cells(2, 1).Value = "AAAPE1234E"
-                   sheet.Cells(4, 1).Value = "01/04/2026"
-                   sheet.Cells(5, 1).Value = "31/03/2027"
-                   sheet.Cells(6, 1).Value = 1500000
-                   Ctl(Of Button)(annexure, "btnF5").PerformClick()
-               End Sub)
-        Deductor.CloseChildren()
+        EnterReturn(no)
         Ui.Messages.Clear()
         Ui.Run(Sub()
                    Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form16FY1819ToolStripMenuItem7").PerformClick()
@@ -95,6 +58,17 @@ Public Class Form130Tests
                End Sub)
         Assert.True(Ui.Messages.SequenceEqual({"This will delete all existing generated certificate for the selected criterion and generate the certificate freshly. Do you want to continue?", "Certificate Generate Successfully"}), String.Join(" | ", Ui.Messages))
         Assert.Equal("7000", CStr(Sql("Select TotalTDSDeducted From TDS_TRACES_Certificate_Info_16 Where AssesseeNo=" & no & " And FormType='16New-24Q' And DeducteePAN='AAAPE1234E'")))
+        Deductor.CloseChildren()
+    End Sub
+
+    ' The employee's Q1 salary row saved through Form 138 (tax 7000) and the year's computation
+    ' saved through the Q4 salary annexure.
+    Private Shared Sub EnterReturn(no As Long)
+        Sql("Delete From " & Annual & " Where AssesseeNo=" & no)
+        Sql("Delete From " & Quarterly & " Where AssesseeNo=" & no)
+        SalaryReturns.Form138("AAAPE1234E", "30/04/2026", 300000, 7000)
+        Dim annexure = SalaryReturns.Annexure("EMPLOYEE ONE", "AAAPE1234E", 1500000)
+        Ui.Run(Sub() Ctl(Of Button)(annexure, "btnF5").PerformClick())
         Deductor.CloseChildren()
     End Sub
 

@@ -17,11 +17,10 @@ Public Class Form131Tests
     <Fact>
     Public Sub Form133_GeneratedPreviewedExportedAndRegistered()
         Dim no = Steps.Selected()
-        Const table = "TDSForm143_NonSalaryTCSTransaction_2026_2027"
-        Sql("Delete From " & table & " Where AssesseeNo=" & no)
-        ' The row the return form saves for a deductee (its columns and values, as its save writes them).
-        Sql("Insert Into " & table & " (AssesseeNo, Quarter, ReturnType, DeducteeName, PAN, PaymentDate, AmountPaid, TotalTDS, ReturnSecCode, TDSSection) Values (" &
-            no & ", 'Q1', 'Original', 'BUYER ONE', 'AAAPB1234B', '15/05/2026', '50000', '1000', '6CE', '206C')")
+        Sql("Delete From TDSForm143_NonSalaryTCSTransaction_2026_2027 Where AssesseeNo=" & no)
+        ' The Q1 return entered through Form 143: one collectee row, its tax 1000.
+        SalaryReturns.Form143(50000)
+        Deductor.CloseChildren()
         QuarterCertificate(no, "Form27DToolStripMenuItem", "frmForm133_27D", "radCorporate", "TDS_Form27D", "BUYER ONE", "AAAPB1234B")
     End Sub
 

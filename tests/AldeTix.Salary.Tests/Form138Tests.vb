@@ -12,20 +12,7 @@ Public Class Form138Tests
         Catch
         End Try
         Ui.Messages.Clear()
-        Ui.Run(Sub()
-                   Click(Ctl(Of Label)(DefaultForm("frmAssesseeIndex"), "lbl24Q1"))
-                   Dim f = Child("frm138_SalaryTDSComputation")
-                   Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprEntry_Sheet1")
-                   sheet.Cells(2, 1).Value = "EMPLOYEE ONE"
-                   sheet.Cells(2, 5).Value = pan
-                   sheet.Cells(0, 1).Value = deductionDate
-                   sheet.Cells(1, 1).Value = deductionDate
-                   sheet.Cells(5, 1).Value = 80000
-                   sheet.Cells(1, 3).Value = 5000
-                   sheet.Cells(2, 3).Value = 5000
-                   sheet.Cells(6, 3).Value = "Yes"
-                   Ctl(Of Button)(f, "btnF5").PerformClick()
-               End Sub)
+        SalaryReturns.Form138(pan, deductionDate, 80000, 5000)
         Return no
     End Function
 

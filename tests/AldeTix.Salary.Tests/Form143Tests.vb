@@ -12,21 +12,8 @@ Public Class Form143Tests
         End Try
         Sql("Delete From TDS_ComputationChallan Where AssesseeNo=" & no)
         Ui.Messages.Clear()
+        Dim f = SalaryReturns.Form143(100000)
         Dim listed = Ui.Run(Function()
-                                Click(Ctl(Of Label)(DefaultForm("frmAssesseeIndex"), "lbl27EQ1"))
-                                Dim f = Child("frm143_NonSalaryTCS")
-                                Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprEntry_Sheet1")
-                                sheet.Cells(2, 1).Value = "BUYER ONE"
-                                sheet.Cells(4, 5).Value = "AAAPB1234B"
-                                sheet.Cells(0, 1).Value = "10/06/2026"
-                                sheet.Cells(1, 1).Value = "10/06/2026"
-                                sheet.Cells(3, 1).Value = "1068"
-                                sheet.Cells(5, 7).Value = "1068"
-                                sheet.Cells(4, 1).Value = "Y"
-                                sheet.Cells(5, 1).Value = 100000
-                                sheet.Cells(3, 3).Value = 2000
-                                sheet.Cells(0, 5).Value = 2000
-                                Ctl(Of Button)(f, "btnF5").PerformClick()
                                 Dim list = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprTransDetails_Sheet1")
                                 Return Enumerable.Range(0, list.RowCount).Any(Function(r) Enumerable.Range(0, list.ColumnCount).Any(Function(c) list.Cells(r, c).Text = "BUYER ONE"))
                             End Function)

@@ -11,17 +11,9 @@ Public Class SalaryAnnexureTests
         Catch
         End Try
         Ui.Messages.Clear()
+        Dim f = SalaryReturns.Annexure("EMPLOYEE TWO", "AAAPE2345E", 1500000)
         Dim figures = Ui.Run(Function()
-                                 Click(Ctl(Of Label)(DefaultForm("frmAssesseeIndex"), "lbl24Q4"))
-                                 Ctl(Of Button)(Child("frm138_SalaryTDSComputation"), "btnSalaryAnnexure").PerformClick()
-                                 Dim f = Child("frmAnnualSalaryComputationFY1819New")
                                  Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprEntry_Sheet1")
-                                 sheet.Cells(0, 1).Value = "EMPLOYEE TWO"
-                                 sheet.Cells(1, 1).Value = "G-Other"
-                                 sheet.Cells(2, 1).Value = "AAAPE2345E"
-                                 sheet.Cells(4, 1).Value = "01/04/2026"
-                                 sheet.Cells(5, 1).Value = "31/03/2027"
-                                 sheet.Cells(6, 1).Value = 1500000
                                  Dim result = {sheet.Cells(3, 3).Value, sheet.Cells(13, 3).Value, sheet.Cells(14, 3).Value, sheet.Cells(1, 5).Value, sheet.Cells(3, 5).Value}.Select(Function(v) CDbl(v)).ToArray()
                                  Ctl(Of Button)(f, "btnF5").PerformClick()
                                  Return result
