@@ -19,8 +19,8 @@ Public Class frmChallanReport
         Dim dtChallan As DataTable = Nothing
         Dim strTable1 As String = ""
         Dim strTable2 As String = ""
-        ' Table names embed the tax year with an underscore, e.g. "2026-2027" with Q1 gives
-        ' TDS138_Form24QChallan_2026_2027_Q1.
+        ' Year table names embed the tax year with an underscore, e.g. "2026-2027" gives
+        ' TDSForm138_SalaryTDSTransaction_2026_2027.
         Dim strTY As String = cboTY.Text.Replace("-", "_")
         ' Backslashes and single quotes are doubled because the value is placed inside a quoted
         ' SQL literal.
@@ -29,8 +29,8 @@ Public Class frmChallanReport
         If cboForm.Text = "138" Then
             If cboQuater.Text = "All" Then
                 For Each Quater In strQuaters
-                    strTable1 = "TDS138_Form24QChallan_" & strTY & "_" & Quater
-                    strTable2 = "TDS138_Form24QTDS_" & strTY & "_" & Quater
+                    strTable1 = "TDS_ComputationChallan"
+                    strTable2 = "TDSForm138_SalaryTDSTransaction_" & strTY
 
                     ' A quarter is read only when both its slip table and its deduction table
                     ' exist. In "All" mode a quarter missing either one is skipped without a
@@ -39,18 +39,18 @@ Public Class frmChallanReport
                         ' The LEFT JOIN keeps slips that no deduction row points to, with
                         ' UtilizedAmount 0. Balance is the tax part only, not the full deposit.
                         ' For example, TDS 10000, interest 200 and utilized 7500 give
-                        ' ChallanAmount 10200 but BalanceAmount 2500. For form 138 the deduction
-                        ' table's ChallanNo is matched to the slip's SrNo, not to the slip's own
-                        ' ChallanNo column.
+                        ' ChallanAmount 10200 but BalanceAmount 2500. Deduction rows of the
+                        ' year table point at their slip in TDS_ComputationChallan through
+                        ' TagedChallanID.
                         strQuery = "SELECT " &
                    "'" & Quater & "' AS Quarter, " &
-                   " C.SrNo, " &
+                   " C.ChallanID AS SrNo, " &
                    " C.TDS, " &
                    " C.Interest, " &
                    " C.Fees, " &
-                   " C.Penalty, " &
+                   " C.Other AS Penalty, " &
                    " C.TotalTaxDeposited AS ChallanAmount, " &
-                   " C.Mode, " &
+                   " C.ModeOfDeposite AS Mode, " &
                    " C.BSRCode AS BSRCode, " &
                    " C.ChallanNo AS ChallanNo, " &
                    " C.DateOfDeposit, " &
@@ -59,15 +59,15 @@ Public Class frmChallanReport
                    " C.TDS - COALESCE(T.UtilizedAmount,0) AS BalanceAmount " &
                    "FROM " & strTable1 & " C " &
                    "LEFT JOIN ( " &
-                   "   SELECT ChallanNo, " &
-                   "   SUM(TotalTDSDeposited) AS UtilizedAmount " &
+                   "   SELECT TagedChallanID, " &
+                   "   SUM(TotalTDS) AS UtilizedAmount " &
                    "   FROM " & strTable2 & " " &
                    "  WHERE AssesseeNo = " & GalreRen_TDS.lnAssesseeNo & " " &
-                   "  AND ReturnType = '" & strReturnType & "' " &
-                   "   GROUP BY ChallanNo " &
-                   ") T ON C.SrNo = T.ChallanNo " &
+                   "  AND ReturnType = '" & strReturnType & "' AND Quarter = '" & Quater & "' " &
+                   "   GROUP BY TagedChallanID " &
+                   ") T ON C.ChallanID = T.TagedChallanID " &
                    "WHERE C.AssesseeNo = " & GalreRen_TDS.lnAssesseeNo & " " &
-                   " AND C.ReturnType = '" & strReturnType & "' " &
+                   " AND C.ReturnType = '" & strReturnType & "' AND C.Quarter = '" & Quater & "' AND C.FormType = '138' AND C.FY = '" & cboTY.Text & "' " &
                    "ORDER BY C.DateOfDeposit"
 
                         ' The first quarter's result is copied and later quarters are merged into
@@ -82,18 +82,18 @@ Public Class frmChallanReport
                     End If
                 Next
             Else
-                strTable1 = "TDS138_Form24QChallan_" & strTY & "_" & cboQuater.Text
-                strTable2 = "TDS138_Form24QTDS_" & strTY & "_" & cboQuater.Text
+                strTable1 = "TDS_ComputationChallan"
+                strTable2 = "TDSForm138_SalaryTDSTransaction_" & strTY
                 If GalreRen_TDS.CheckTableExist(strTable1) = True And GalreRen_TDS.CheckTableExist(strTable2) = True Then
                     strQuery = "SELECT " &
                    "'" & cboQuater.Text & "' AS Quarter, " &
-                   " C.SrNo, " &
+                   " C.ChallanID AS SrNo, " &
                    " C.TDS, " &
                    " C.Interest, " &
                    " C.Fees, " &
-                   " C.Penalty, " &
+                   " C.Other AS Penalty, " &
                    " C.TotalTaxDeposited AS ChallanAmount, " &
-                   " C.Mode, " &
+                   " C.ModeOfDeposite AS Mode, " &
                    " C.BSRCode AS BSRCode, " &
                    " C.ChallanNo AS ChallanNo, " &
                    " C.DateOfDeposit, " &
@@ -102,15 +102,15 @@ Public Class frmChallanReport
                    " C.TDS - COALESCE(T.UtilizedAmount,0) AS BalanceAmount " &
                    "FROM " & strTable1 & " C " &
                    "LEFT JOIN ( " &
-                   "   SELECT ChallanNo, " &
-                   "          SUM(TotalTDSDeposited) AS UtilizedAmount " &
+                   "   SELECT TagedChallanID, " &
+                   "          SUM(TotalTDS) AS UtilizedAmount " &
                    "   FROM " & strTable2 & " " &
                    "  WHERE AssesseeNo = " & GalreRen_TDS.lnAssesseeNo & " " &
-                   "    AND ReturnType = '" & strReturnType & "' " &
-                   "   GROUP BY ChallanNo " &
-                   ") T ON C.SrNo = T.ChallanNo " &
+                   "    AND ReturnType = '" & strReturnType & "' AND Quarter = '" & cboQuater.Text & "' " &
+                   "   GROUP BY TagedChallanID " &
+                   ") T ON C.ChallanID = T.TagedChallanID " &
                    "WHERE C.AssesseeNo = " & GalreRen_TDS.lnAssesseeNo & " " &
-                   " AND C.ReturnType = '" & strReturnType & "' " &
+                   " AND C.ReturnType = '" & strReturnType & "' AND C.Quarter = '" & cboQuater.Text & "' AND C.FormType = '138' AND C.FY = '" & cboTY.Text & "' " &
                    "ORDER BY C.DateOfDeposit"
 
                     dtChallan = Connect.GetTable(strQuery)
@@ -208,40 +208,40 @@ Public Class frmChallanReport
         If cboForm.Text = "143" Then
             If cboQuater.Text = "All" Then
                 For Each Quater In strQuaters
-                    strTable1 = "TDS_Form143_27EQChallan_" & strTY & "_" & Quater
-                    strTable2 = "TDS_Form143_27EQTCS_" & strTY & "_" & Quater
+                    strTable1 = "TDS_ComputationChallan"
+                    strTable2 = "TDSForm143_NonSalaryTCSTransaction_" & strTY
 
                     If GalreRen_TDS.CheckTableExist(strTable1) = True And GalreRen_TDS.CheckTableExist(strTable2) = True Then
-                        ' Form 143 takes the tax part from the TCS column, so the balance here is
-                        ' TCS minus utilized, shown under the same grid headings as the other
-                        ' forms.
+                        ' Form 143 saves the tax collected in the challan's TDS column, shown as
+                        ' TCS; the balance is that minus utilized, under the same grid headings as
+                        ' the other forms.
                         strQuery = "SELECT " &
                    "'" & Quater & "' AS Quarter, " &
-                   " C.SrNo, " &
-                   " C.TCS, " &
+                   " C.ChallanID AS SrNo, " &
+                   " C.TDS AS TCS, " &
                    " C.Interest, " &
                    " C.Fees, " &
                    " C.Other, " &
                    " C.TotalTaxDeposited AS ChallanAmount, " &
-                   " C.ModeOfDeposit, " &
-                   " C.BankBranchCode AS BSRCode, " &
+                   " C.ModeOfDeposite AS ModeOfDeposit, " &
+                   " C.BSRCode AS BSRCode, " &
                    " C.ChallanNo AS ChallanNo, " &
-                   " C.DateOfChallan, " &
+                   " C.DateOfDeposit AS DateOfChallan, " &
                    " C.MinorHead, " &
                    " COALESCE(T.UtilizedAmount,0) AS UtilizedAmount, " &
-                   " C.TCS - COALESCE(T.UtilizedAmount,0) AS BalanceAmount " &
+                   " C.TDS - COALESCE(T.UtilizedAmount,0) AS BalanceAmount " &
                    "FROM " & strTable1 & " C " &
                    "LEFT JOIN ( " &
-                   "   SELECT ChallanRowNo, " &
-                   "          SUM(TotalTaxDeposited) AS UtilizedAmount " &
+                   "   SELECT TagedChallanID, " &
+                   "          SUM(TotalTDS) AS UtilizedAmount " &
                    "   FROM " & strTable2 & " " &
                    "  WHERE AssesseeNo = " & GalreRen_TDS.lnAssesseeNo & " " &
-                   "    AND ReturnType = '" & strReturnType & "' " &
-                   "   GROUP BY ChallanRowNo " &
-                   ") T ON C.SrNo = T.ChallanRowNo " &
+                   "    AND ReturnType = '" & strReturnType & "' AND Quarter = '" & Quater & "' " &
+                   "   GROUP BY TagedChallanID " &
+                   ") T ON C.ChallanID = T.TagedChallanID " &
                    "WHERE C.AssesseeNo = " & GalreRen_TDS.lnAssesseeNo & " " &
-                   " AND C.ReturnType = '" & strReturnType & "' " &
-                   "ORDER BY C.DateOfChallan"
+                   " AND C.ReturnType = '" & strReturnType & "' AND C.Quarter = '" & Quater & "' AND C.FormType = '143' AND C.FY = '" & cboTY.Text & "' " &
+                   "ORDER BY C.DateOfDeposit"
 
                         Dim dtChallanSub As DataTable = Connect.GetTable(strQuery)
                         If IsNothing(dtChallan) Then
@@ -252,37 +252,37 @@ Public Class frmChallanReport
                     End If
                 Next
             Else
-                strTable1 = "TDS_Form143_27EQChallan_" & strTY & "_" & cboQuater.Text
-                strTable2 = "TDS_Form143_27EQTCS_" & strTY & "_" & cboQuater.Text
+                strTable1 = "TDS_ComputationChallan"
+                strTable2 = "TDSForm143_NonSalaryTCSTransaction_" & strTY
 
                 If GalreRen_TDS.CheckTableExist(strTable1) = True And GalreRen_TDS.CheckTableExist(strTable2) = True Then
                     strQuery = "SELECT " &
                    "'" & cboQuater.Text & "' AS Quarter, " &
-                   " C.SrNo, " &
-                   " C.TCS, " &
+                   " C.ChallanID AS SrNo, " &
+                   " C.TDS AS TCS, " &
                    " C.Interest, " &
                    " C.Fees, " &
                    " C.Other, " &
                    " C.TotalTaxDeposited AS ChallanAmount, " &
-                   " C.ModeOfDeposit, " &
-                   " C.BankBranchCode AS BSRCode, " &
+                   " C.ModeOfDeposite AS ModeOfDeposit, " &
+                   " C.BSRCode AS BSRCode, " &
                    " C.ChallanNo AS ChallanNo, " &
-                   " C.DateOfChallan, " &
+                   " C.DateOfDeposit AS DateOfChallan, " &
                    " C.MinorHead, " &
                    " COALESCE(T.UtilizedAmount,0) AS UtilizedAmount, " &
-                   " C.TCS - COALESCE(T.UtilizedAmount,0) AS BalanceAmount " &
+                   " C.TDS - COALESCE(T.UtilizedAmount,0) AS BalanceAmount " &
                    "FROM " & strTable1 & " C " &
                    "LEFT JOIN ( " &
-                   "   SELECT ChallanRowNo, " &
-                   "          SUM(TotalTaxDeposited) AS UtilizedAmount " &
+                   "   SELECT TagedChallanID, " &
+                   "          SUM(TotalTDS) AS UtilizedAmount " &
                    "   FROM " & strTable2 & " " &
                    "  WHERE AssesseeNo = " & GalreRen_TDS.lnAssesseeNo & " " &
-                   "    AND ReturnType = '" & strReturnType & "' " &
-                   "   GROUP BY ChallanRowNo " &
-                   ") T ON C.SrNo = T.ChallanRowNo " &
+                   "    AND ReturnType = '" & strReturnType & "' AND Quarter = '" & cboQuater.Text & "' " &
+                   "   GROUP BY TagedChallanID " &
+                   ") T ON C.ChallanID = T.TagedChallanID " &
                    "WHERE C.AssesseeNo = " & GalreRen_TDS.lnAssesseeNo & " " &
-                   " AND C.ReturnType = '" & strReturnType & "' " &
-                   "ORDER BY C.DateOfChallan"
+                   " AND C.ReturnType = '" & strReturnType & "' AND C.Quarter = '" & cboQuater.Text & "' AND C.FormType = '143' AND C.FY = '" & cboTY.Text & "' " &
+                   "ORDER BY C.DateOfDeposit"
 
                     dtChallan = Connect.GetTable(strQuery)
                 Else
@@ -294,37 +294,37 @@ Public Class frmChallanReport
         If cboForm.Text = "144" Then
             If cboQuater.Text = "All" Then
                 For Each Quater In strQuaters
-                    strTable1 = "TDS_Form144_27QChallan_" & strTY & "_" & Quater
-                    strTable2 = "TDS_Form144_27QTDS_" & strTY & "_" & Quater
+                    strTable1 = "TDS_ComputationChallan"
+                    strTable2 = "TDSForm144_NonResidentTDSTransaction_" & strTY
 
                     If GalreRen_TDS.CheckTableExist(strTable1) = True And GalreRen_TDS.CheckTableExist(strTable2) = True Then
                         strQuery = "SELECT " &
                    "'" & Quater & "' AS Quarter, " &
-                   " C.SrNo, " &
+                   " C.ChallanID AS SrNo, " &
                    " C.TDS, " &
                    " C.Interest, " &
                    " C.Fees, " &
                    " C.Other, " &
                    " C.TotalTaxDeposited AS ChallanAmount, " &
-                   " C.ModeOfDeposit, " &
-                   " C.BankBranchCode AS BSRCode, " &
+                   " C.ModeOfDeposite AS ModeOfDeposit, " &
+                   " C.BSRCode AS BSRCode, " &
                    " C.ChallanNo AS ChallanNo, " &
-                   " C.DateOfChallan, " &
+                   " C.DateOfDeposit AS DateOfChallan, " &
                    " C.MinorHead, " &
                    " COALESCE(T.UtilizedAmount,0) AS UtilizedAmount, " &
                    " C.TDS - COALESCE(T.UtilizedAmount,0) AS BalanceAmount " &
                    "FROM " & strTable1 & " C " &
                    "LEFT JOIN ( " &
-                   "   SELECT ChallanRowNo, " &
-                   "          SUM(TotalTaxDeposited) AS UtilizedAmount " &
+                   "   SELECT TagedChallanID, " &
+                   "          SUM(TotalTDS) AS UtilizedAmount " &
                    "   FROM " & strTable2 & " " &
                    "  WHERE AssesseeNo = " & GalreRen_TDS.lnAssesseeNo & " " &
-                   "    AND ReturnType = '" & strReturnType & "' " &
-                   "   GROUP BY ChallanRowNo " &
-                   ") T ON C.SrNo = T.ChallanRowNo " &
+                   "    AND ReturnType = '" & strReturnType & "' AND Quarter = '" & Quater & "' " &
+                   "   GROUP BY TagedChallanID " &
+                   ") T ON C.ChallanID = T.TagedChallanID " &
                    "WHERE C.AssesseeNo = " & GalreRen_TDS.lnAssesseeNo & " " &
-                   " AND C.ReturnType = '" & strReturnType & "' " &
-                   "ORDER BY C.DateOfChallan"
+                   " AND C.ReturnType = '" & strReturnType & "' AND C.Quarter = '" & Quater & "' AND C.FormType = '144' AND C.FY = '" & cboTY.Text & "' " &
+                   "ORDER BY C.DateOfDeposit"
 
                         Dim dtChallanSub As DataTable = Connect.GetTable(strQuery)
                         If IsNothing(dtChallan) Then
@@ -335,36 +335,36 @@ Public Class frmChallanReport
                     End If
                 Next
             Else
-                strTable1 = "TDS_Form144_27QChallan_" & strTY & "_" & cboQuater.Text
-                strTable2 = "TDS_Form144_27QTDS_" & strTY & "_" & cboQuater.Text
+                strTable1 = "TDS_ComputationChallan"
+                strTable2 = "TDSForm144_NonResidentTDSTransaction_" & strTY
                 If GalreRen_TDS.CheckTableExist(strTable1) = True And GalreRen_TDS.CheckTableExist(strTable2) = True Then
                     strQuery = "SELECT " &
                    "'" & cboQuater.Text & "' AS Quarter, " &
-                   " C.SrNo, " &
+                   " C.ChallanID AS SrNo, " &
                    " C.TDS, " &
                    " C.Interest, " &
                    " C.Fees, " &
                    " C.Other, " &
                    " C.TotalTaxDeposited AS ChallanAmount, " &
-                   " C.ModeOfDeposit, " &
-                   " C.BankBranchCode AS BSRCode, " &
+                   " C.ModeOfDeposite AS ModeOfDeposit, " &
+                   " C.BSRCode AS BSRCode, " &
                    " C.ChallanNo AS ChallanNo, " &
-                   " C.DateOfChallan, " &
+                   " C.DateOfDeposit AS DateOfChallan, " &
                    " C.MinorHead, " &
                    " COALESCE(T.UtilizedAmount,0) AS UtilizedAmount, " &
                    " C.TDS - COALESCE(T.UtilizedAmount,0) AS BalanceAmount " &
                    "FROM " & strTable1 & " C " &
                    "LEFT JOIN ( " &
-                   "   SELECT ChallanRowNo, " &
-                   "          SUM(TotalTaxDeposited) AS UtilizedAmount " &
+                   "   SELECT TagedChallanID, " &
+                   "          SUM(TotalTDS) AS UtilizedAmount " &
                    "   FROM " & strTable2 & " " &
                    "  WHERE AssesseeNo = " & GalreRen_TDS.lnAssesseeNo & " " &
-                   "    AND ReturnType = '" & strReturnType & "' " &
-                   "   GROUP BY ChallanRowNo " &
-                   ") T ON C.SrNo = T.ChallanRowNo " &
+                   "    AND ReturnType = '" & strReturnType & "' AND Quarter = '" & cboQuater.Text & "' " &
+                   "   GROUP BY TagedChallanID " &
+                   ") T ON C.ChallanID = T.TagedChallanID " &
                    "WHERE C.AssesseeNo = " & GalreRen_TDS.lnAssesseeNo & " " &
-                   " AND C.ReturnType = '" & strReturnType & "' " &
-                   "ORDER BY C.DateOfChallan"
+                   " AND C.ReturnType = '" & strReturnType & "' AND C.Quarter = '" & cboQuater.Text & "' AND C.FormType = '144' AND C.FY = '" & cboTY.Text & "' " &
+                   "ORDER BY C.DateOfDeposit"
 
                     dtChallan = Connect.GetTable(strQuery)
                 Else

@@ -142,4 +142,46 @@ Public Class ChallanTests
         Assert.Equal({"Data load successfully."}, Ui.Messages)
         Deductor.CloseChildren()
     End Sub
+
+    <Fact>
+    Public Sub ConsumedAndBalanceReport_ReadsForm144AsItsReturnSavesIt()
+        Dim no = Deductor.Selected()
+        Sql("Delete From TDSForm144_NonResidentTDSTransaction_2026_2027 Where AssesseeNo=" & no)
+        Sql("Delete From TDS_ComputationChallan Where AssesseeNo=" & no)
+        ' A Form 144 quarter saved through the return: a deductee row (tax 5000) and a challan
+        ' prepared for it, whose deposit is then raised to 8000 in its challan grid.
+        Dim f = Ui.Run(Function()
+                           Click(Ctl(Of Label)(DefaultForm("frmAssesseeIndex"), "lbl27Q1"))
+                           Dim r = Deductor.Child("frm144_NonSalaryNonResidence")
+                           Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(r, "sprEntry_Sheet1")
+                           sheet.Cells(2, 1).Value = "OVERSEAS LICENSOR"
+                           sheet.Cells(3, 5).Value = "AAACL5678L"
+                           sheet.Cells(3, 1).Value = "195-Other sums payable to a non-resident"
+                           sheet.Cells(0, 1).Value = "20/06/2026"
+                           sheet.Cells(1, 1).Value = "20/06/2026"
+                           sheet.Cells(5, 1).Value = 250000
+                           sheet.Cells(3, 3).Value = 5000
+                           sheet.Cells(6, 3).Value = 5000
+                           Ctl(Of Button)(r, "btnF5").PerformClick()
+                           Return r
+                       End Function)
+        Returns.PrepareChallan(f)
+        Ui.Run(Sub() Challans.Enter(f, "195", 8000, "07/07/2026"))
+        Ui.Messages.Clear()
+        Dim row = Ui.Run(Function()
+                             Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "ChallanReportToolStripMenuItem").PerformClick()
+                             Dim r = DefaultForm("frmChallanReport")
+                             Ctl(Of ComboBox)(r, "cboTY").Text = "2026-2027"
+                             Ctl(Of ComboBox)(r, "cboReturnType").Text = "Original"
+                             Ctl(Of ComboBox)(r, "cboQuater").Text = "All"
+                             Ctl(Of ComboBox)(r, "cboForm").Text = "144"
+                             Ctl(Of Button)(r, "btnViewData").PerformClick()
+                             Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(r, "sprChallan_Sheet1")
+                             Return {CStr(sheet.RowCount), sheet.Cells(0, 0).Text, sheet.Cells(0, 9).Text, CStr(Val(sheet.Cells(0, 12).Value)), CStr(Val(sheet.Cells(0, 13).Value))}
+                         End Function)
+        ' The row tagged to the challan counts as used, in the quarter it was saved in.
+        Assert.True({"1", "Q1", "12345", "5000", "3000"}.SequenceEqual(row), String.Join(" | ", Ui.Messages) & " | " & String.Join("|", row))
+        Assert.Equal({"Data load successfully."}, Ui.Messages)
+        Deductor.CloseChildren()
+    End Sub
 End Class
