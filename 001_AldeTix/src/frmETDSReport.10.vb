@@ -36,10 +36,10 @@ Partial Public Class frmETDSReport
         ' select 27EQ. Columns 2 to 5 are Q1 to Q4.
         If blnIsMySql = False Then
             If sprStatus_Sheet1.Cells(2, 2).Value = True Then
-                tbl = "TDS_Form140_26QTDS_" & fy & "_Q1"
+                tbl = "TDSForm140_NonSalaryTDSTransaction_" & fy
                 ' Only the deductee table's existence is checked, and a quarter whose table is
-                ' missing is skipped without a message. The challan table name is built from the
-                ' same year and quarter.
+                ' missing is skipped without a message. The quarter's rows are taken from the year
+                ' table, and their challans from TDS_ComputationChallan.
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     ' INSERT ... SELECT fills the target columns by position, not by the select
                     ' aliases. The ten values land as PAN, name, section, date, amount and tax,
@@ -47,40 +47,40 @@ Partial Public Class frmETDSReport
                     ' into FormNo and branch code into BSRCode. The grid labels and bindings
                     ' depend on this order. The assessee number is spliced in unquoted, so
                     ' lblAssesseeNo must hold a plain number. The inner join drops deductions
-                    ' whose ChallanRowNo has no challan with the same SrNo and return type.
+                    ' whose TagedChallanID has no challan with that ChallanID and return type.
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanDDOSNo as ChallanNo,challan.DateOfChallan,challan.BankBranchCodeReceiptNo as BankBranchCode from [" + tbl + "] " _
-                    & " as deductee inner join [TDS140_Form26QChallan_" & fy & "_Q1] as challan on deductee.AssesseeNo=challan.AssesseeNo And deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " And challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " And challan.SrNo=deductee.ChallanRowNo And deductee.ReturnType=challan.ReturnType And challan.ReturnType='Original' order by deductee.DudecteeName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from [" + tbl + "] " _
+                    & " as deductee inner join [TDS_ComputationChallan] as challan on deductee.AssesseeNo=challan.AssesseeNo And deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " And challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " And challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q1' And deductee.ReturnType=challan.ReturnType And challan.ReturnType='Original' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
             If sprStatus_Sheet1.Cells(2, 3).Value = True Then
-                tbl = "TDS_Form140_26QTDS_" & fy & "_Q2"
+                tbl = "TDSForm140_NonSalaryTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanDDOSNo as ChallanNo,challan.DateOfChallan,challan.BankBranchCodeReceiptNo as BankBranchCode from  [" + tbl + "]" _
-                    & " as deductee inner join [TDS140_Form26QChallan_" & fy & "_Q2] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.DudecteeName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from  [" + tbl + "]" _
+                    & " as deductee inner join [TDS_ComputationChallan] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q2' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
             If sprStatus_Sheet1.Cells(2, 4).Value = True Then
-                tbl = "TDS_Form140_26QTDS_" & fy & "_Q3"
+                tbl = "TDSForm140_NonSalaryTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanDDOSNo as ChallanNo,challan.DateOfChallan,challan.BankBranchCodeReceiptNo as BankBranchCode from  [" + tbl + "] as deductee" _
-                    & " inner join [TDS140_Form26QChallan_" & fy & "_Q3] As challan On deductee.AssesseeNo=challan.AssesseeNo And deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " And challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " And challan.SrNo=deductee.ChallanRowNo" _
-                    & " And deductee.ReturnType=challan.ReturnType And challan.ReturnType='Original' order by deductee.DudecteeName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from  [" + tbl + "] as deductee" _
+                    & " inner join [TDS_ComputationChallan] As challan On deductee.AssesseeNo=challan.AssesseeNo And deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " And challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " And challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q3'" _
+                    & " And deductee.ReturnType=challan.ReturnType And challan.ReturnType='Original' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
             If sprStatus_Sheet1.Cells(2, 5).Value = True Then
-                tbl = "TDS_Form140_26QTDS_" & fy & "_Q4"
+                tbl = "TDSForm140_NonSalaryTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     ' This insert names nine target columns without Quarter, and it selects no
                     ' rate. Quarter stays empty for these rows, while the challan number, date and
                     ' branch code still land in ReturnType, FormNo and BSRCode.
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxDeducted,challan.ChallanDDOSNo as ChallanNo,challan.DateOfChallan,challan.BankBranchCodeReceiptNo as BankBranchCode from  [" + tbl + "] As deductee inner join [TDS140_Form26QChallan_" & fy & "_Q4] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.DudecteeName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from  [" + tbl + "] As deductee inner join [TDS_ComputationChallan] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q4' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
@@ -92,40 +92,40 @@ Partial Public Class frmETDSReport
                 ' Revised rows come from the same deductee and challan tables as Original rows;
                 ' only the ReturnType filter differs. Ticking both for one quarter reports both
                 ' sets, one after the other, under the same PANs.
-                tbl = "TDS_Form140_26QTDS_" & fy & "_Q1"
+                tbl = "TDSForm140_NonSalaryTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanDDOSNo as ChallanNo,challan.DateOfChallan,challan.BankBranchCodeReceiptNo as BankBranchCode from [" + tbl + "] " _
-                    & " as deductee inner join [TDS140_Form26QChallan_" & fy & "_Q1] as challan on deductee.AssesseeNo=challan.AssesseeNo And deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " And challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " And challan.SrNo=deductee.ChallanRowNo And deductee.ReturnType=challan.ReturnType And challan.ReturnType='Revised' order by deductee.DudecteeName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from [" + tbl + "] " _
+                    & " as deductee inner join [TDS_ComputationChallan] as challan on deductee.AssesseeNo=challan.AssesseeNo And deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " And challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " And challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q1' And deductee.ReturnType=challan.ReturnType And challan.ReturnType='Revised' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q2
             If sprStatus_Sheet1.Cells(3, 3).Value = True Then
-                tbl = "TDS_Form140_26QTDS_" & fy & "_Q2"
+                tbl = "TDSForm140_NonSalaryTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanDDOSNo as ChallanNo,challan.DateOfChallan,challan.BankBranchCodeReceiptNo as BankBranchCode from  [" + tbl + "] as deductee inner join [TDS140_Form26QChallan_" & fy & "_Q2] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.DudecteeName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from  [" + tbl + "] as deductee inner join [TDS_ComputationChallan] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q2' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q3
             If sprStatus_Sheet1.Cells(3, 4).Value = True Then
-                tbl = "TDS_Form140_26QTDS_" & fy & "_Q3"
+                tbl = "TDSForm140_NonSalaryTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanDDOSNo as ChallanNo,challan.DateOfChallan,challan.BankBranchCodeReceiptNo as BankBranchCode from " _
-                    & " [" + tbl + "] as deductee inner join [TDS140_Form26QChallan_" & fy & "_Q3] As challan On deductee.AssesseeNo=challan.AssesseeNo And deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " And challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " And challan.SrNo=deductee.ChallanRowNo And deductee.ReturnType=challan.ReturnType And challan.ReturnType='Revised' order by deductee.DudecteeName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from " _
+                    & " [" + tbl + "] as deductee inner join [TDS_ComputationChallan] As challan On deductee.AssesseeNo=challan.AssesseeNo And deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " And challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " And challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q3' And deductee.ReturnType=challan.ReturnType And challan.ReturnType='Revised' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q4
             If sprStatus_Sheet1.Cells(3, 5).Value = True Then
-                tbl = "TDS_Form140_26QTDS_" & fy & "_Q4"
+                tbl = "TDSForm140_NonSalaryTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
 
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxDeducted,challan.ChallanDDOSNo as ChallanNo,challan.DateOfChallan,challan.BankBranchCodeReceiptNo as BankBranchCode from  [" + tbl + "] As deductee inner join [TDS140_Form26QChallan_" & fy & "_Q4] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.DudecteeName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from  [" + tbl + "] As deductee inner join [TDS_ComputationChallan] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q4' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
 
@@ -135,48 +135,48 @@ Partial Public Class frmETDSReport
             '24Q Original
             'Q1
             If sprStatus_Sheet1.Cells(0, 2).Value = True Then
-                ' 24Q Original, from status row 0. The 24Q tables use a TDS138 prefix and employee
+                ' 24Q Original, from status row 0. The 24Q year table has employee
                 ' columns, which are mapped into the summary layout by aliases.
-                tbl = "TDS138_Form24QTDS_" & fy & "_Q1"
+                tbl = "TDSForm138_SalaryTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
 
                     ' 24Q rows carry no rate. Nine values fill PAN through BSRCode, skipping
                     ' Quarter, so the rate column shows empty for employees. The challan link here
-                    ' is deductee.ChallanNo against challan.SrNo, and the columns are mapped by
+                    ' is deductee.TagedChallanID against challan.ChallanID, and the columns are mapped by
                     ' aliases into the same positions as the 26Q rows.
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.SectionCode,deductee.DateOfDeduction as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDSDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode" _
-                    & " from  [" + tbl + "] as deductee inner join [TDS138_Form24QChallan_" & fy & "_Q1] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.EmployeeName"
+                    & " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTaxDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode" _
+                    & " from  [" + tbl + "] as deductee inner join [TDS_ComputationChallan] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q1' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.EmployeeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q2
             If sprStatus_Sheet1.Cells(0, 3).Value = True Then
-                tbl = "TDS138_Form24QTDS_" & fy & "_Q2"
+                tbl = "TDSForm138_SalaryTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.SectionCode,deductee.DateOfDeduction as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDSDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from " _
-                    & " [" + tbl + "] as deductee inner join [TDS138_Form24QChallan_" & fy & "_Q2] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.EmployeeName"
+                    & " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTaxDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from " _
+                    & " [" + tbl + "] as deductee inner join [TDS_ComputationChallan] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q2' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.EmployeeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q3
             If sprStatus_Sheet1.Cells(0, 4).Value = True Then
-                tbl = "TDS138_Form24QTDS_" & fy & "_Q3"
+                tbl = "TDSForm138_SalaryTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.SectionCode,deductee.DateOfDeduction as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDSDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from " _
-                    & " [" + tbl + "] as deductee inner join [TDS138_Form24QChallan_" & fy & "_Q3] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.EmployeeName"
+                    & " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTaxDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from " _
+                    & " [" + tbl + "] as deductee inner join [TDS_ComputationChallan] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q3' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.EmployeeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q4
             If sprStatus_Sheet1.Cells(0, 5).Value = True Then
-                tbl = "TDS138_Form24QTDS_" & fy & "_Q4"
+                tbl = "TDSForm138_SalaryTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.SectionCode,deductee.DateOfDeduction as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDSDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from " _
-                    & " [" + tbl + "] as deductee inner join [TDS138_Form24QChallan_" & fy & "_Q4] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.EmployeeName"
+                    & " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTaxDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from " _
+                    & " [" + tbl + "] as deductee inner join [TDS_ComputationChallan] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q4' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.EmployeeName"
                     Connect.RunSql(sql)
                 End If
             End If
@@ -187,49 +187,49 @@ Partial Public Class frmETDSReport
             If sprStatus_Sheet1.Cells(1, 2).Value = True Then
                 ' 24Q Revised, from status row 1. These are the same tables as 24Q Original,
                 ' keeping only rows whose ReturnType is Revised on both sides.
-                tbl = "TDS138_Form24QTDS_" & fy & "_Q1"
+                tbl = "TDSForm138_SalaryTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
 
 
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,ReturnType,FormNo,BSRCode) " _
-                      & " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.SectionCode,deductee.DateOfDeduction as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDSDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from " _
-                      & " [" + tbl + "] as deductee inner join [TDS138_Form24QChallan_" & fy & "_Q1] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.EmployeeName"
+                      & " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTaxDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from " _
+                      & " [" + tbl + "] as deductee inner join [TDS_ComputationChallan] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q1' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.EmployeeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q2
             If sprStatus_Sheet1.Cells(1, 3).Value = True Then
-                tbl = "TDS138_Form24QTDS_" & fy & "_Q2"
+                tbl = "TDSForm138_SalaryTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
 
 
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,ReturnType,FormNo,BSRCode) " _
-                      & " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.SectionCode,deductee.DateOfDeduction as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDSDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from " _
-                      & " [" + tbl + "] as deductee inner join [TDS138_Form24QChallan_" & fy & "_Q2] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.EmployeeName"
+                      & " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTaxDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from " _
+                      & " [" + tbl + "] as deductee inner join [TDS_ComputationChallan] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q2' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.EmployeeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q3
             If sprStatus_Sheet1.Cells(1, 4).Value = True Then
-                tbl = "TDS138_Form24QTDS_" & fy & "_Q3"
+                tbl = "TDSForm138_SalaryTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
 
 
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,ReturnType,FormNo,BSRCode) " _
-                      & " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.SectionCode,deductee.DateOfDeduction as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDSDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from " _
-                      & " [" + tbl + "] as deductee inner join [TDS138_Form24QChallan_" & fy & "_Q3] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.EmployeeName"
+                      & " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTaxDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from " _
+                      & " [" + tbl + "] as deductee inner join [TDS_ComputationChallan] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q3' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.EmployeeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q4
             If sprStatus_Sheet1.Cells(1, 5).Value = True Then
-                tbl = "TDS138_Form24QTDS_" & fy & "_Q4"
+                tbl = "TDSForm138_SalaryTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
 
 
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,ReturnType,FormNo,BSRCode) " _
-                      & " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.SectionCode,deductee.DateOfDeduction as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDSDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from " _
-                      & " [" + tbl + "] as deductee inner join [TDS138_Form24QChallan_" & fy & "_Q4] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.EmployeeName"
+                      & " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTaxDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from " _
+                      & " [" + tbl + "] as deductee inner join [TDS_ComputationChallan] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q4' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.EmployeeName"
                     Connect.RunSql(sql)
                 End If
             End If
@@ -240,43 +240,43 @@ Partial Public Class frmETDSReport
                 ' 27Q Original, from status row 4. The challan table's own ChallanNo and
                 ' BankBranchCode columns are used, with the same ten-column positional mapping as
                 ' 26Q Q1 to Q3, so the rate lands in Quarter.
-                tbl = "TDS_Form144_27QTDS_" & fy & "_Q1"
+                tbl = "TDSForm144_NonResidentTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode from " _
-                    & " [" + tbl + "] as deductee inner join [TDS_Form144_27QChallan_" & fy & "_Q1] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.DudecteeName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from " _
+                    & " [" + tbl + "] as deductee inner join [TDS_ComputationChallan] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q1' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q2
             If sprStatus_Sheet1.Cells(4, 3).Value = True Then
-                tbl = "TDS_Form144_27QTDS_" & fy & "_Q2"
+                tbl = "TDSForm144_NonResidentTDSTransaction_" & fy
 
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode from " _
-                    & " [" + tbl + "] as deductee inner join [TDS_Form144_27QChallan_" & fy & "_Q2] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.DudecteeName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from " _
+                    & " [" + tbl + "] as deductee inner join [TDS_ComputationChallan] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q2' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q3
             If sprStatus_Sheet1.Cells(4, 4).Value = True Then
-                tbl = "TDS_Form144_27QTDS_" & fy & "_Q3"
+                tbl = "TDSForm144_NonResidentTDSTransaction_" & fy
 
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode from " _
-                    & " [" + tbl + "] as deductee inner join [TDS_Form144_27QChallan_" & fy & "_Q3] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.DudecteeName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from " _
+                    & " [" + tbl + "] as deductee inner join [TDS_ComputationChallan] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q3' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q4
             If sprStatus_Sheet1.Cells(4, 5).Value = True Then
-                tbl = "TDS_Form144_27QTDS_" & fy & "_Q4"
+                tbl = "TDSForm144_NonResidentTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode from  " _
-                    & " [" + tbl + "] as deductee inner join [TDS_Form144_27QChallan_" & fy & "_Q4] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & "and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.DudecteeName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from  " _
+                    & " [" + tbl + "] as deductee inner join [TDS_ComputationChallan] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & "and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q4' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
@@ -286,42 +286,42 @@ Partial Public Class frmETDSReport
             If sprStatus_Sheet1.Cells(5, 2).Value = True Then
                 ' 27Q Revised, from status row 5. This uses the same tables as 27Q Original,
                 ' filtered on ReturnType Revised.
-                tbl = "TDS_Form144_27QTDS_" & fy & "_Q1"
+                tbl = "TDSForm144_NonResidentTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode from " _
-                    & " [" + tbl + "] as deductee inner join [TDS_Form144_27QChallan_" & fy & "_Q1] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.DudecteeName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from " _
+                    & " [" + tbl + "] as deductee inner join [TDS_ComputationChallan] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q1' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q2
             If sprStatus_Sheet1.Cells(5, 3).Value = True Then
-                tbl = "TDS_Form144_27QTDS_" & fy & "_Q2"
+                tbl = "TDSForm144_NonResidentTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode from " _
-                    & " [" + tbl + "] as deductee inner join [TDS_Form144_27QChallan_" & fy & "_Q2] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.DudecteeName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from " _
+                    & " [" + tbl + "] as deductee inner join [TDS_ComputationChallan] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q2' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q3
             If sprStatus_Sheet1.Cells(5, 4).Value = True Then
-                tbl = "TDS_Form144_27QTDS_" & fy & "_Q3"
+                tbl = "TDSForm144_NonResidentTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode from " _
-                    & " [" + tbl + "] as deductee inner join [TDS_Form144_27QChallan_" & fy & "_Q3] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.DudecteeName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from " _
+                    & " [" + tbl + "] as deductee inner join [TDS_ComputationChallan] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q3' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q4
             If sprStatus_Sheet1.Cells(5, 5).Value = True Then
-                tbl = "TDS_Form144_27QTDS_" & fy & "_Q4"
+                tbl = "TDSForm144_NonResidentTDSTransaction_" & fy
 
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode from  " _
-                    & " [" + tbl + "] as deductee inner join [TDS_Form144_27QChallan_" & fy & "_Q4] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & "and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.DudecteeName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from  " _
+                    & " [" + tbl + "] as deductee inner join [TDS_ComputationChallan] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & "and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q4' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
@@ -332,46 +332,46 @@ Partial Public Class frmETDSReport
                 ' 27EQ collection data is mapped into the TDS layout. Party PAN and name go to PAN
                 ' and name, collection code to section, collected tax to deducted tax, and
                 ' collection rate into Quarter. Status row 6 selects Original.
-                tbl = "TDS_Form143_27EQTCS_" & fy & "_Q1"
+                tbl = "TDSForm143_NonSalaryTCSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     ' The collected tax fills TotalTDSDeducted, so the Total rows add deducted and
                     ' collected tax together in column 5 when a PAN appears under both.
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.PartyPAN as PAN,deductee.PartyName as deducteeName,deductee.CollectionCode as SectionCode,deductee.DateOfTCS as DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxCollected as TotalTaxDeducted,deductee.RateOfTCS as RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode from " _
-                    & " [" + tbl + "] as deductee inner join [TDS_Form143_27EQChallan_" & fy & "_Q1] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.PartyName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from " _
+                    & " [" + tbl + "] as deductee inner join [TDS_ComputationChallan] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q1' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q2
             If sprStatus_Sheet1.Cells(6, 3).Value = True Then
-                tbl = "TDS_Form143_27EQTCS_" & fy & "_Q2"
+                tbl = "TDSForm143_NonSalaryTCSTransaction_" & fy
 
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.PartyPAN as PAN,deductee.PartyName as deducteeName,deductee.CollectionCode as SectionCode,deductee.DateOfTCS as DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxCollected as TotalTaxDeducted,deductee.RateOfTCS as RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode from  " _
-                    & " [" + tbl + "] as deductee inner join [TDS_Form143_27EQChallan_" & fy & "_Q2] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.PartyName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from  " _
+                    & " [" + tbl + "] as deductee inner join [TDS_ComputationChallan] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q2' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q3
             If sprStatus_Sheet1.Cells(6, 4).Value = True Then
-                tbl = "TDS_Form143_27EQTCS_" & fy & "_Q3"
+                tbl = "TDSForm143_NonSalaryTCSTransaction_" & fy
 
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.PartyPAN as PAN,deductee.PartyName as deducteeName,deductee.CollectionCode as SectionCode,deductee.DateOfTCS as DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxCollected as TotalTaxDeducted,deductee.RateOfTCS as RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode from  " _
-                    & " [" + tbl + "] as deductee inner join [TDS_Form143_27EQChallan_" & fy & "_Q3] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.PartyName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from  " _
+                    & " [" + tbl + "] as deductee inner join [TDS_ComputationChallan] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q3' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q4
             If sprStatus_Sheet1.Cells(6, 5).Value = True Then
-                tbl = "TDS_Form143_27EQTCS_" & fy & "_Q4"
+                tbl = "TDSForm143_NonSalaryTCSTransaction_" & fy
 
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.PartyPAN as PAN,deductee.PartyName as deducteeName,deductee.CollectionCode as SectionCode,deductee.DateOfTCS as DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxCollected as TotalTaxDeducted,deductee.RateOfTCS as RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode from " _
-                    & " [" + tbl + "] as deductee inner join [TDS_Form143_27EQChallan_" & fy & "_Q4] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.PartyName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from " _
+                    & " [" + tbl + "] as deductee inner join [TDS_ComputationChallan] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q4' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
@@ -381,45 +381,45 @@ Partial Public Class frmETDSReport
             If sprStatus_Sheet1.Cells(7, 2).Value = True Then
                 ' 27EQ Revised, from status row 7. This uses the same tables as 27EQ Original,
                 ' filtered on ReturnType Revised.
-                tbl = "TDS_Form143_27EQTCS_" & fy & "_Q1"
+                tbl = "TDSForm143_NonSalaryTCSTransaction_" & fy
 
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.PartyPAN as PAN,deductee.PartyName as deducteeName,deductee.CollectionCode as SectionCode,deductee.DateOfTCS as DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxCollected as TotalTaxDeducted,deductee.RateOfTCS as RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode from " _
-                    & " [" + tbl + "] as deductee inner join [TDS_Form143_27EQChallan_" & fy & "_Q1] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.PartyName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from " _
+                    & " [" + tbl + "] as deductee inner join [TDS_ComputationChallan] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q1' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q2
             If sprStatus_Sheet1.Cells(7, 3).Value = True Then
-                tbl = "TDS_Form143_27EQTCS_" & fy & "_Q2"
+                tbl = "TDSForm143_NonSalaryTCSTransaction_" & fy
 
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.PartyPAN as PAN,deductee.PartyName as deducteeName,deductee.CollectionCode as SectionCode,deductee.DateOfTCS as DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxCollected as TotalTaxDeducted,deductee.RateOfTCS as RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode from  " _
-                    & " [" + tbl + "] as deductee inner join [TDS_Form143_27EQChallan_" & fy & "_Q2] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.PartyName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from  " _
+                    & " [" + tbl + "] as deductee inner join [TDS_ComputationChallan] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q2' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q3
             If sprStatus_Sheet1.Cells(7, 4).Value = True Then
-                tbl = "TDS_Form143_27EQTCS_" & fy & "_Q3"
+                tbl = "TDSForm143_NonSalaryTCSTransaction_" & fy
 
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.PartyPAN as PAN,deductee.PartyName as deducteeName,deductee.CollectionCode as SectionCode,deductee.DateOfTCS as DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxCollected as TotalTaxDeducted,deductee.RateOfTCS as RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode from  " _
-                    & " [" + tbl + "] as deductee inner join [TDS_Form143_27EQChallan_" & fy & "_Q3] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.PartyName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from  " _
+                    & " [" + tbl + "] as deductee inner join [TDS_ComputationChallan] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q3' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q4
             If sprStatus_Sheet1.Cells(7, 5).Value = True Then
-                tbl = "TDS_Form143_27EQTCS_" & fy & "_Q4"
+                tbl = "TDSForm143_NonSalaryTCSTransaction_" & fy
 
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.PartyPAN as PAN,deductee.PartyName as deducteeName,deductee.CollectionCode as SectionCode,deductee.DateOfTCS as DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxCollected as TotalTaxDeducted,deductee.RateOfTCS as RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode from " _
-                    & " [" + tbl + "] as deductee inner join [TDS_Form143_27EQChallan_" & fy & "_Q4] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.PartyName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from " _
+                    & " [" + tbl + "] as deductee inner join [TDS_ComputationChallan] as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q4' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
@@ -429,50 +429,49 @@ Partial Public Class frmETDSReport
 
             '--26Q Original
             'Q1
-            If sprStatus_Sheet1.Cells(0, 2).Value = True Then
+            If sprStatus_Sheet1.Cells(2, 2).Value = True Then
                 ' In the MySQL branch, the deductee table is quoted with backticks and the challan
-                ' table name is left bare. Here status rows 0 and 1 select 26Q Original and
-                ' Revised, and rows 2 and 3 select 24Q. Rows 4 to 7 select 27Q and 27EQ, as above.
-                tbl = "TDS_Form140_26QTDS_" & fy & "_Q1"
+                ' table name is left bare. Status rows 2 and 3 select 26Q Original and
+                ' Revised, and rows 0 and 1 select 24Q. Rows 4 to 7 select 27Q and 27EQ, as above.
+                tbl = "TDSForm140_NonSalaryTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     ' The backticks quote the deductee table for MySQL, while the challan table
-                    ' name is bare. The year text spliced into it must therefore form a plain
-                    ' identifier once hyphens become underscores.
+                    ' name is bare.
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanDDOSNo as ChallanNo,challan.DateOfChallan,challan.BankBranchCodeReceiptNo as BankBranchCode from `" + tbl + "`" _
-                    & " as deductee inner join TDS140_Form26QChallan_" & fy & "_Q1 as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.DudecteeName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from `" + tbl + "`" _
+                    & " as deductee inner join TDS_ComputationChallan as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q1' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q2
-            If sprStatus_Sheet1.Cells(0, 3).Value = True Then
-                tbl = "TDS_Form140_26QTDS_" & fy & "_Q2"
+            If sprStatus_Sheet1.Cells(2, 3).Value = True Then
+                tbl = "TDSForm140_NonSalaryTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanDDOSNo as ChallanNo,challan.DateOfChallan,challan.BankBranchCodeReceiptNo as BankBranchCode from `" + tbl + "`" _
-                    & " as deductee inner join TDS140_Form26QChallan_" & fy & "_Q2 as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.DudecteeName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from `" + tbl + "`" _
+                    & " as deductee inner join TDS_ComputationChallan as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q2' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q3
-            If sprStatus_Sheet1.Cells(0, 4).Value = True Then
-                tbl = "TDS_Form140_26QTDS_" & fy & "_Q3"
+            If sprStatus_Sheet1.Cells(2, 4).Value = True Then
+                tbl = "TDSForm140_NonSalaryTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanDDOSNo as ChallanNo,challan.DateOfChallan,challan.BankBranchCodeReceiptNo as BankBranchCode from `" + tbl + "`" _
-                    & " as deductee inner join TDS140_Form26QChallan_" & fy & "_Q3 as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.DudecteeName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from `" + tbl + "`" _
+                    & " as deductee inner join TDS_ComputationChallan as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q3' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q4
-            If sprStatus_Sheet1.Cells(0, 5).Value = True Then
-                tbl = "TDS_Form140_26QTDS_" & fy & "_Q4"
+            If sprStatus_Sheet1.Cells(2, 5).Value = True Then
+                tbl = "TDSForm140_NonSalaryTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     ' This Q4 insert names all ten target columns and carries RateOfTDS into
                     ' Quarter, like Q1 to Q3.
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanDDOSNo as ChallanNo,challan.DateOfChallan,challan.BankBranchCodeReceiptNo as BankBranchCode from `" + tbl + "`" _
-                    & " as deductee inner join TDS140_Form26QChallan_" & fy & "_Q4 as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.DudecteeName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from `" + tbl + "`" _
+                    & " as deductee inner join TDS_ComputationChallan as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q4' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
@@ -481,44 +480,44 @@ Partial Public Class frmETDSReport
             '--26Q Revised
 
             'Q1
-            If sprStatus_Sheet1.Cells(1, 2).Value = True Then
-                ' 26Q Revised, from status row 1 in this branch. This uses the same tables as 26Q
+            If sprStatus_Sheet1.Cells(3, 2).Value = True Then
+                ' 26Q Revised, from status row 3. This uses the same tables as 26Q
                 ' Original, keeping only rows whose ReturnType is Revised on both sides.
-                tbl = "TDS_Form140_26QTDS_" & fy & "_Q1"
+                tbl = "TDSForm140_NonSalaryTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanDDOSNo as ChallanNo,challan.DateOfChallan,challan.BankBranchCodeReceiptNo as BankBranchCode from `" + tbl + "`" _
-                    & " as deductee inner join TDS140_Form26QChallan_" & fy & "_Q1 as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.DudecteeName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from `" + tbl + "`" _
+                    & " as deductee inner join TDS_ComputationChallan as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q1' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q2
-            If sprStatus_Sheet1.Cells(1, 3).Value = True Then
-                tbl = "TDS_Form140_26QTDS_" & fy & "_Q2"
+            If sprStatus_Sheet1.Cells(3, 3).Value = True Then
+                tbl = "TDSForm140_NonSalaryTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanDDOSNo as ChallanNo,challan.DateOfChallan,challan.BankBranchCodeReceiptNo as BankBranchCode from `" + tbl + "`" _
-                    & " as deductee inner join TDS140_Form26QChallan_" & fy & "_Q2 as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.DudecteeName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from `" + tbl + "`" _
+                    & " as deductee inner join TDS_ComputationChallan as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q2' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q3
-            If sprStatus_Sheet1.Cells(1, 4).Value = True Then
-                tbl = "TDS_Form140_26QTDS_" & fy & "_Q3"
+            If sprStatus_Sheet1.Cells(3, 4).Value = True Then
+                tbl = "TDSForm140_NonSalaryTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanDDOSNo as ChallanNo,challan.DateOfChallan,challan.BankBranchCodeReceiptNo as BankBranchCode from `" + tbl + "`" _
-                    & " as deductee inner join TDS140_Form26QChallan_" & fy & "_Q3 as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.DudecteeName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from `" + tbl + "`" _
+                    & " as deductee inner join TDS_ComputationChallan as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q3' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q4
-            If sprStatus_Sheet1.Cells(1, 5).Value = True Then
-                tbl = "TDS_Form140_26QTDS_" & fy & "_Q4"
+            If sprStatus_Sheet1.Cells(3, 5).Value = True Then
+                tbl = "TDSForm140_NonSalaryTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanDDOSNo as ChallanNo,challan.DateOfChallan,challan.BankBranchCodeReceiptNo as BankBranchCode from `" + tbl + "`" _
-                    & " as deductee inner join TDS140_Form26QChallan_" & fy & "_Q4 as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.DudecteeName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from `" + tbl + "`" _
+                    & " as deductee inner join TDS_ComputationChallan as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q4' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
@@ -526,45 +525,45 @@ Partial Public Class frmETDSReport
 
             '24Q Original
             'Q1
-            If sprStatus_Sheet1.Cells(2, 2).Value = True Then
-                ' 24Q Original, from status row 2 in this branch. There are nine target columns
+            If sprStatus_Sheet1.Cells(0, 2).Value = True Then
+                ' 24Q Original, from status row 0. There are nine target columns
                 ' without Quarter, so no rate is shown for these rows.
-                tbl = "TDS138_Form24QTDS_" & fy & "_Q1"
+                tbl = "TDSForm138_SalaryTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
 
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.SectionCode,deductee.DateOfDeduction as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDSDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode" _
-                    & " from `" + tbl + "` as deductee inner join TDS138_Form24QChallan_" & fy & "_Q1 as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.EmployeeName"
+                    & " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTaxDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode" _
+                    & " from `" + tbl + "` as deductee inner join TDS_ComputationChallan as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q1' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.EmployeeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q2
-            If sprStatus_Sheet1.Cells(2, 3).Value = True Then
-                tbl = "TDS138_Form24QTDS_" & fy & "_Q2"
+            If sprStatus_Sheet1.Cells(0, 3).Value = True Then
+                tbl = "TDSForm138_SalaryTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.SectionCode,deductee.DateOfDeduction as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDSDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from `" + tbl + "`" _
-                    & " as deductee inner join TDS138_Form24QChallan_" & fy & "_Q2 as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.EmployeeName"
+                    & " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTaxDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from `" + tbl + "`" _
+                    & " as deductee inner join TDS_ComputationChallan as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q2' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.EmployeeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q3
-            If sprStatus_Sheet1.Cells(2, 4).Value = True Then
-                tbl = "TDS138_Form24QTDS_" & fy & "_Q3"
+            If sprStatus_Sheet1.Cells(0, 4).Value = True Then
+                tbl = "TDSForm138_SalaryTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.SectionCode,deductee.DateOfDeduction as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDSDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from `" + tbl + "`" _
-                    & " as deductee inner join TDS138_Form24QChallan_" & fy & "_Q3 as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & "and challan.SrNo=deductee.ChallanNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.EmployeeName"
+                    & " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTaxDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from `" + tbl + "`" _
+                    & " as deductee inner join TDS_ComputationChallan as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q3' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.EmployeeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q4
-            If sprStatus_Sheet1.Cells(2, 5).Value = True Then
-                tbl = "TDS138_Form24QTDS_" & fy & "_Q4"
+            If sprStatus_Sheet1.Cells(0, 5).Value = True Then
+                tbl = "TDSForm138_SalaryTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.SectionCode,deductee.DateOfDeduction as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDSDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from `" + tbl + "`" _
-                    & " as deductee inner join TDS138_Form24QChallan_" & fy & "_Q4 as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.EmployeeName"
+                    & " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTaxDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from `" + tbl + "`" _
+                    & " as deductee inner join TDS_ComputationChallan as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q4' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.EmployeeName"
                     Connect.RunSql(sql)
                 End If
             End If
@@ -572,51 +571,51 @@ Partial Public Class frmETDSReport
 
             '24Q Revised
             'Q1
-            If sprStatus_Sheet1.Cells(3, 2).Value = True Then
-                ' 24Q Revised, from status row 3 in this branch. This uses the same tables as 24Q
+            If sprStatus_Sheet1.Cells(1, 2).Value = True Then
+                ' 24Q Revised, from status row 1. This uses the same tables as 24Q
                 ' Original, filtered on ReturnType Revised.
-                tbl = "TDS138_Form24QTDS_" & fy & "_Q1"
+                tbl = "TDSForm138_SalaryTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
 
 
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,ReturnType,FormNo,BSRCode) " _
-                      & " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.SectionCode,deductee.DateOfDeduction as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDSDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from `" + tbl + "`" _
-                      & " as deductee inner join TDS138_Form24QChallan_" & fy & "_Q1 as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.EmployeeName"
+                      & " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTaxDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from `" + tbl + "`" _
+                      & " as deductee inner join TDS_ComputationChallan as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q1' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.EmployeeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q2
-            If sprStatus_Sheet1.Cells(3, 3).Value = True Then
-                tbl = "TDS138_Form24QTDS_" & fy & "_Q2"
+            If sprStatus_Sheet1.Cells(1, 3).Value = True Then
+                tbl = "TDSForm138_SalaryTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
 
 
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,ReturnType,FormNo,BSRCode) " _
-                      & " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.SectionCode,deductee.DateOfDeduction as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDSDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from `" + tbl + "`" _
-                      & " as deductee inner join TDS138_Form24QChallan_" & fy & "_Q2 as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.EmployeeName"
+                      & " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTaxDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from `" + tbl + "`" _
+                      & " as deductee inner join TDS_ComputationChallan as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q2' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.EmployeeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q3
-            If sprStatus_Sheet1.Cells(3, 4).Value = True Then
-                tbl = "TDS138_Form24QTDS_" & fy & "_Q3"
+            If sprStatus_Sheet1.Cells(1, 4).Value = True Then
+                tbl = "TDSForm138_SalaryTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
 
 
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,ReturnType,FormNo,BSRCode) " _
-                      & " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.SectionCode,deductee.DateOfDeduction as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDSDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from `" + tbl + "`" _
-                      & " as deductee inner join TDS138_Form24QChallan_" & fy & "_Q3 as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & "and challan.SrNo=deductee.ChallanNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.EmployeeName"
+                      & " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTaxDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from `" + tbl + "`" _
+                      & " as deductee inner join TDS_ComputationChallan as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q3' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.EmployeeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q4
-            If sprStatus_Sheet1.Cells(3, 5).Value = True Then
-                tbl = "TDS138_Form24QTDS_" & fy & "_Q4"
+            If sprStatus_Sheet1.Cells(1, 5).Value = True Then
+                tbl = "TDSForm138_SalaryTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
 
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,ReturnType,FormNo,BSRCode) " _
-                      & " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.SectionCode,deductee.DateOfDeduction as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDSDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from `" + tbl + "`" _
-                      & " as deductee inner join TDS138_Form24QChallan_" & fy & "_Q4 as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.EmployeeName"
+                      & " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTaxDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from `" + tbl + "`" _
+                      & " as deductee inner join TDS_ComputationChallan as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q4' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.EmployeeName"
                     Connect.RunSql(sql)
                 End If
             End If
@@ -626,43 +625,43 @@ Partial Public Class frmETDSReport
             If sprStatus_Sheet1.Cells(4, 2).Value = True Then
                 ' 27Q Original, from status row 4. It uses the same ten-column positional mapping
                 ' as 26Q, with the challan's ChallanNo and BankBranchCode.
-                tbl = "TDS_Form144_27QTDS_" & fy & "_Q1"
+                tbl = "TDSForm144_NonResidentTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode from `" + tbl + "`" _
-                    & " as deductee inner join TDS_Form144_27QChallan_" & fy & "_Q1 as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.DudecteeName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from `" + tbl + "`" _
+                    & " as deductee inner join TDS_ComputationChallan as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q1' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q2
             If sprStatus_Sheet1.Cells(4, 3).Value = True Then
-                tbl = "TDS_Form144_27QTDS_" & fy & "_Q2"
+                tbl = "TDSForm144_NonResidentTDSTransaction_" & fy
 
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode from `" + tbl + "`" _
-                    & " as deductee inner join TDS_Form144_27QChallan_" & fy & "_Q2 as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.DudecteeName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from `" + tbl + "`" _
+                    & " as deductee inner join TDS_ComputationChallan as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q2' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q3
             If sprStatus_Sheet1.Cells(4, 4).Value = True Then
-                tbl = "TDS_Form144_27QTDS_" & fy & "_Q3"
+                tbl = "TDSForm144_NonResidentTDSTransaction_" & fy
 
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode from  `" + tbl + "`" _
-                    & " as deductee inner join TDS_Form144_27QChallan_" & fy & "_Q3 as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.DudecteeName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from  `" + tbl + "`" _
+                    & " as deductee inner join TDS_ComputationChallan as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q3' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q4
             If sprStatus_Sheet1.Cells(4, 5).Value = True Then
-                tbl = "TDS_Form144_27QTDS_" & fy & "_Q4"
+                tbl = "TDSForm144_NonResidentTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode from `" + tbl + "`" _
-                    & " as deductee inner join TDS_Form144_27QChallan_" & fy & "_Q4 as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.DudecteeName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from `" + tbl + "`" _
+                    & " as deductee inner join TDS_ComputationChallan as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q4' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
@@ -672,42 +671,42 @@ Partial Public Class frmETDSReport
             If sprStatus_Sheet1.Cells(5, 2).Value = True Then
                 ' 27Q Revised, from status row 5. This uses the same tables as 27Q Original,
                 ' filtered on ReturnType Revised.
-                tbl = "TDS_Form144_27QTDS_" & fy & "_Q1"
+                tbl = "TDSForm144_NonResidentTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode from `" + tbl + "`" _
-                    & " as deductee inner join TDS_Form144_27QChallan_" & fy & "_Q1 as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.DudecteeName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from `" + tbl + "`" _
+                    & " as deductee inner join TDS_ComputationChallan as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q1' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q2
             If sprStatus_Sheet1.Cells(5, 3).Value = True Then
-                tbl = "TDS_Form144_27QTDS_" & fy & "_Q2"
+                tbl = "TDSForm144_NonResidentTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode from `" + tbl + "`" _
-                    & " as deductee inner join TDS_Form144_27QChallan_" & fy & "_Q2 as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.DudecteeName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from `" + tbl + "`" _
+                    & " as deductee inner join TDS_ComputationChallan as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q2' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q3
             If sprStatus_Sheet1.Cells(5, 4).Value = True Then
-                tbl = "TDS_Form144_27QTDS_" & fy & "_Q3"
+                tbl = "TDSForm144_NonResidentTDSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode from  `" + tbl + "`" _
-                    & " as deductee inner join TDS_Form144_27QChallan_" & fy & "_Q3 as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.DudecteeName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from  `" + tbl + "`" _
+                    & " as deductee inner join TDS_ComputationChallan as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q3' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q4
             If sprStatus_Sheet1.Cells(5, 5).Value = True Then
-                tbl = "TDS_Form144_27QTDS_" & fy & "_Q4"
+                tbl = "TDSForm144_NonResidentTDSTransaction_" & fy
 
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode from `" + tbl + "`" _
-                    & " as deductee inner join TDS_Form144_27QChallan_" & fy & "_Q4 as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.DudecteeName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from `" + tbl + "`" _
+                    & " as deductee inner join TDS_ComputationChallan as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q4' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
@@ -717,42 +716,42 @@ Partial Public Class frmETDSReport
             If sprStatus_Sheet1.Cells(6, 2).Value = True Then
                 ' 27EQ Original, from status row 6. Party and collection columns are renamed into
                 ' the TDS layout, and the collection rate lands in Quarter.
-                tbl = "TDS_Form143_27EQTCS_" & fy & "_Q1"
+                tbl = "TDSForm143_NonSalaryTCSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.PartyPAN as PAN,deductee.PartyName as deducteeName,deductee.CollectionCode as SectionCode,deductee.DateOfTCS as DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxCollected as TotalTaxDeducted,deductee.RateOfTCS as RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode from `" + tbl + "`" _
-                    & " as deductee inner join TDS_Form143_27EQChallan_" & fy & "_Q1 as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.PartyName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from `" + tbl + "`" _
+                    & " as deductee inner join TDS_ComputationChallan as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q1' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q2
             If sprStatus_Sheet1.Cells(6, 3).Value = True Then
-                tbl = "TDS_Form143_27EQTCS_" & fy & "_Q2"
+                tbl = "TDSForm143_NonSalaryTCSTransaction_" & fy
 
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.PartyPAN as PAN,deductee.PartyName as deducteeName,deductee.CollectionCode as SectionCode,deductee.DateOfTCS as DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxCollected as TotalTaxDeducted,deductee.RateOfTCS as RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode from `" + tbl + "`" _
-                    & " as deductee inner join TDS_Form143_27EQChallan_" & fy & "_Q2 as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.PartyName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from `" + tbl + "`" _
+                    & " as deductee inner join TDS_ComputationChallan as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q2' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q3
             If sprStatus_Sheet1.Cells(6, 4).Value = True Then
-                tbl = "TDS_Form143_27EQTCS_" & fy & "_Q3"
+                tbl = "TDSForm143_NonSalaryTCSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.PartyPAN as PAN,deductee.PartyName as deducteeName,deductee.CollectionCode as SectionCode,deductee.DateOfTCS as DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxCollected as TotalTaxDeducted,deductee.RateOfTCS as RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode from `" + tbl + "`" _
-                    & " as deductee inner join TDS_Form143_27EQChallan_" & fy & "_Q3 as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.PartyName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from `" + tbl + "`" _
+                    & " as deductee inner join TDS_ComputationChallan as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q3' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q4
             If sprStatus_Sheet1.Cells(6, 5).Value = True Then
-                tbl = "TDS_Form143_27EQTCS_" & fy & "_Q4"
+                tbl = "TDSForm143_NonSalaryTCSTransaction_" & fy
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.PartyPAN as PAN,deductee.PartyName as deducteeName,deductee.CollectionCode as SectionCode,deductee.DateOfTCS as DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxCollected as TotalTaxDeducted,deductee.RateOfTCS as RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode from `" + tbl + "`" _
-                    & " as deductee inner join TDS_Form143_27EQChallan_" & fy & "_Q4 as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.PartyName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from `" + tbl + "`" _
+                    & " as deductee inner join TDS_ComputationChallan as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q4' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
@@ -762,45 +761,45 @@ Partial Public Class frmETDSReport
             If sprStatus_Sheet1.Cells(7, 2).Value = True Then
                 ' 27EQ Revised, from status row 7. This uses the same tables as 27EQ Original,
                 ' filtered on ReturnType Revised.
-                tbl = "TDS_Form143_27EQTCS_" & fy & "_Q1"
+                tbl = "TDSForm143_NonSalaryTCSTransaction_" & fy
 
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.PartyPAN as PAN,deductee.PartyName as deducteeName,deductee.CollectionCode as SectionCode,deductee.DateOfTCS as DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxCollected as TotalTaxDeducted,deductee.RateOfTCS as RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode from `" + tbl + "`" _
-                    & " as deductee inner join TDS_Form143_27EQChallan_" & fy & "_Q1 as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.PartyName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from `" + tbl + "`" _
+                    & " as deductee inner join TDS_ComputationChallan as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q1' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q2
             If sprStatus_Sheet1.Cells(7, 3).Value = True Then
-                tbl = "TDS_Form143_27EQTCS_" & fy & "_Q2"
+                tbl = "TDSForm143_NonSalaryTCSTransaction_" & fy
 
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.PartyPAN as PAN,deductee.PartyName as deducteeName,deductee.CollectionCode as SectionCode,deductee.DateOfTCS as DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxCollected as TotalTaxDeducted,deductee.RateOfTCS as RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode from `" + tbl + "`" _
-                    & " as deductee inner join TDS_Form143_27EQChallan_" & fy & "_Q2 as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.PartyName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from `" + tbl + "`" _
+                    & " as deductee inner join TDS_ComputationChallan as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q2' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q3
             If sprStatus_Sheet1.Cells(7, 4).Value = True Then
-                tbl = "TDS_Form143_27EQTCS_" & fy & "_Q3"
+                tbl = "TDSForm143_NonSalaryTCSTransaction_" & fy
 
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.PartyPAN as PAN,deductee.PartyName as deducteeName,deductee.CollectionCode as SectionCode,deductee.DateOfTCS as DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxCollected as TotalTaxDeducted,deductee.RateOfTCS as RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode from `" + tbl + "`" _
-                    & " as deductee inner join TDS_Form143_27EQChallan_" & fy & "_Q3 as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.PartyName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from `" + tbl + "`" _
+                    & " as deductee inner join TDS_ComputationChallan as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q3' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If
             'Q4
             If sprStatus_Sheet1.Cells(7, 5).Value = True Then
-                tbl = "TDS_Form143_27EQTCS_" & fy & "_Q4"
+                tbl = "TDSForm143_NonSalaryTCSTransaction_" & fy
 
                 If GalreRen_TDS.CheckTableExist(tbl) Then
                     sql = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " _
-                    & " select deductee.PartyPAN as PAN,deductee.PartyName as deducteeName,deductee.CollectionCode as SectionCode,deductee.DateOfTCS as DateOfTDS,deductee.AmountOfPayment,deductee.TotalTaxCollected as TotalTaxDeducted,deductee.RateOfTCS as RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode from `" + tbl + "`" _
-                    & " as deductee inner join TDS_Form143_27EQChallan_" & fy & "_Q4 as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.SrNo=deductee.ChallanRowNo and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.PartyName"
+                    & " select deductee.PAN as PAN,deductee.DeducteeName as deducteeName,deductee.TDSSection as SectionCode,deductee.DeductionDate as DateOfTDS,deductee.AmountPaid as AmountOfPayment,deductee.TotalTDS as TotalTaxDeducted,deductee.Rate as RateOfTDS,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan,challan.BSRCode as BankBranchCode from `" + tbl + "`" _
+                    & " as deductee inner join TDS_ComputationChallan as challan on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.AssesseeNo=" & Me.lblAssesseeNo.Text & " and challan.ChallanID=deductee.TagedChallanID and deductee.Quarter='Q4' and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised' order by deductee.DeducteeName"
                     Connect.RunSql(sql)
                 End If
             End If

@@ -18,15 +18,15 @@ Partial Public Class frmETDSReport
         Dim wr As IO.StreamWriter
 
         ' Each hyphen in the year text becomes an underscore so it can form part of a table name
-        ' such as TDS_Form140_26QTDS_<year>_Q1.
+        ' such as TDSForm140_NonSalaryTDSTransaction_<year>.
         strFY = frmAssesseeIndex.cboFY.Text.Replace("-", "_")
 
         If blnIsMySql = False Then
 
-            ' Every quarter's query selects this same list, so all four tables have the same
-            ' columns in the same order.
-            StrColumn26Q = "ChallanRowNo,DudecteeCode,DudecteePAN,DudecteeName,SectionCode,DateOfCredit,AmountOfPayment,LastTotalTaxDeducted," &
-                    "TotalTaxDeducted,LastTotalTaxDeposited,TotalTaxDeposited,DateOfTDS,RateOfTDS,AmtSec194NF20L,AmtSec194NF1Crore,AmtSec194N,ReasonForNonDed,NumberOfCertificate"
+            ' Every quarter's query selects this same list from the year table, under the same
+            ' column names in the same order (the values the return form does not keep are empty).
+            StrColumn26Q = "TagedChallanID as ChallanRowNo,DeducteeCode as DudecteeCode,PAN as DudecteePAN,DeducteeName as DudecteeName,TDSSection as SectionCode,PaymentDate as DateOfCredit,AmountPaid as AmountOfPayment,NULL as LastTotalTaxDeducted," &
+                    "TotalTDS as TotalTaxDeducted,NULL as LastTotalTaxDeposited,TotalTDS as TotalTaxDeposited,DeductionDate as DateOfTDS,Rate as RateOfTDS,AmtSec194NF20L,NULL as AmtSec194NF1Crore,AmtSec194N,ReasonForDeduction as ReasonForNonDed,CertNo as NumberOfCertificate"
             ' Each table starts out empty. A quarter whose table does not exist, or that has
             ' neither return ticked, then has zero rows and is skipped below instead of being
             ' Nothing.
@@ -35,55 +35,55 @@ Partial Public Class frmETDSReport
             dtReportQ3 = New DataTable
             dtReportQ4 = New DataTable
 
-            strTableName = "TDS_Form140_26QTDS_" & strFY & "_Q1"
+            strTableName = "TDSForm140_NonSalaryTDSTransaction_" & strFY
             If (CheckTableExist(strTableName)) Then
 
                 ' In the status grid, columns 2 to 5 are quarters 1 to 4, row 2 is the Original
                 ' return and row 3 is the Revised one. If both are ticked, only Original is read.
                 If sprStatus_Sheet1.Cells(2, 2).Value = True Then
                     ' Val returns 0 for a label that does not start with a number.
-                    strSQLQ1 = "select " & StrColumn26Q & " from [" & strTableName & "]  where AssesseeNo=" & Val(lblAssesseeNo.Text) & " and ReturnType=" & "'Original'" & " order by DudecteeName"
+                    strSQLQ1 = "select " & StrColumn26Q & " from [" & strTableName & "]  where AssesseeNo=" & Val(lblAssesseeNo.Text) & " and Quarter='Q1' and ReturnType=" & "'Original'" & " order by DudecteeName"
                     dtReportQ1 = Connect.GetTable(strSQLQ1) 'Original
 
                 ElseIf sprStatus_Sheet1.Cells(3, 2).Value = True Then
-                    strSQLQ1 = "select " & StrColumn26Q & " from [" & strTableName & "]  where AssesseeNo=" & Val(lblAssesseeNo.Text) & " and ReturnType=" & "'Revised'" & " order by DudecteeName"
+                    strSQLQ1 = "select " & StrColumn26Q & " from [" & strTableName & "]  where AssesseeNo=" & Val(lblAssesseeNo.Text) & " and Quarter='Q1' and ReturnType=" & "'Revised'" & " order by DudecteeName"
                     dtReportQ1 = Connect.GetTable(strSQLQ1)    'Revised
                 End If
             End If
 
-            strTableName = "TDS_Form140_26QTDS_" & strFY & "_Q2"
+            strTableName = "TDSForm140_NonSalaryTDSTransaction_" & strFY
             If (CheckTableExist(strTableName)) Then
 
                 If sprStatus_Sheet1.Cells(2, 3).Value = True Then
-                    strSQLQ2 = "select " & StrColumn26Q & " from [" & strTableName & "]  where AssesseeNo=" & Val(lblAssesseeNo.Text) & " and ReturnType=" & "'Original'" & " order by DudecteeName"
+                    strSQLQ2 = "select " & StrColumn26Q & " from [" & strTableName & "]  where AssesseeNo=" & Val(lblAssesseeNo.Text) & " and Quarter='Q2' and ReturnType=" & "'Original'" & " order by DudecteeName"
                     dtReportQ2 = Connect.GetTable(strSQLQ2) 'Original
 
                 ElseIf sprStatus_Sheet1.Cells(3, 3).Value = True Then
-                    strSQLQ2 = "select " & StrColumn26Q & " from [" & strTableName & "]  where AssesseeNo=" & Val(lblAssesseeNo.Text) & " and ReturnType=" & "'Revised'" & " order by DudecteeName"
+                    strSQLQ2 = "select " & StrColumn26Q & " from [" & strTableName & "]  where AssesseeNo=" & Val(lblAssesseeNo.Text) & " and Quarter='Q2' and ReturnType=" & "'Revised'" & " order by DudecteeName"
                     dtReportQ2 = Connect.GetTable(strSQLQ2) 'Revised
                 End If
             End If
 
-            strTableName = "TDS_Form140_26QTDS_" & strFY & "_Q3"
+            strTableName = "TDSForm140_NonSalaryTDSTransaction_" & strFY
             If (CheckTableExist(strTableName)) Then
                 If sprStatus_Sheet1.Cells(2, 4).Value = True Then
-                    strSQLQ3 = "select " & StrColumn26Q & " from [" & strTableName & "]  where AssesseeNo=" & Val(lblAssesseeNo.Text) & " and ReturnType=" & "'Original'" & " order by DudecteeName"
+                    strSQLQ3 = "select " & StrColumn26Q & " from [" & strTableName & "]  where AssesseeNo=" & Val(lblAssesseeNo.Text) & " and Quarter='Q3' and ReturnType=" & "'Original'" & " order by DudecteeName"
                     dtReportQ3 = Connect.GetTable(strSQLQ3) 'Original
 
                 ElseIf sprStatus_Sheet1.Cells(3, 4).Value = True Then
-                    strSQLQ3 = "select " & StrColumn26Q & " from [" & strTableName & "]  where AssesseeNo=" & Val(lblAssesseeNo.Text) & " and ReturnType=" & "'Revised'" & " order by DudecteeName"
+                    strSQLQ3 = "select " & StrColumn26Q & " from [" & strTableName & "]  where AssesseeNo=" & Val(lblAssesseeNo.Text) & " and Quarter='Q3' and ReturnType=" & "'Revised'" & " order by DudecteeName"
                     dtReportQ3 = Connect.GetTable(strSQLQ3) 'Revised
                 End If
             End If
 
-            strTableName = "TDS_Form140_26QTDS_" & strFY & "_Q4"
+            strTableName = "TDSForm140_NonSalaryTDSTransaction_" & strFY
             If (CheckTableExist(strTableName)) Then
                 If sprStatus_Sheet1.Cells(2, 5).Value = True Then
-                    strSQLQ4 = "select " & StrColumn26Q & " from [" & strTableName & "]  where AssesseeNo=" & Val(lblAssesseeNo.Text) & " and ReturnType=" & "'Original'" & " order by DudecteeName"
+                    strSQLQ4 = "select " & StrColumn26Q & " from [" & strTableName & "]  where AssesseeNo=" & Val(lblAssesseeNo.Text) & " and Quarter='Q4' and ReturnType=" & "'Original'" & " order by DudecteeName"
                     dtReportQ4 = Connect.GetTable(strSQLQ4) 'Original
 
                 ElseIf sprStatus_Sheet1.Cells(3, 5).Value = True Then
-                    strSQLQ4 = "select " & StrColumn26Q & " from [" & strTableName & "]  where AssesseeNo=" & Val(lblAssesseeNo.Text) & " and ReturnType=" & "'Revised'" & " order by DudecteeName"
+                    strSQLQ4 = "select " & StrColumn26Q & " from [" & strTableName & "]  where AssesseeNo=" & Val(lblAssesseeNo.Text) & " and Quarter='Q4' and ReturnType=" & "'Revised'" & " order by DudecteeName"
                     dtReportQ4 = Connect.GetTable(strSQLQ4) 'Revised
                 End If
             End If

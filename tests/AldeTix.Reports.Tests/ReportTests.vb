@@ -147,6 +147,37 @@ Public Class ReportTests
     End Sub
 
     <Fact>
+    Public Sub TransactionWiseReportListsEachSavedRowWithItsChallan()
+        Dim no = Deductor.Selected()
+        TaggedChallan(no)
+        ' The client list ticks the quarter, which the report's status grid takes.
+        Ui.Run(Sub()
+                   Dim list = DefaultForm("frmAssesseeIndex")
+                   Click(Ctl(Of ListView)(list, "lstList"))
+                   Ctl(Of ComboBox)(list, "cboFY").Text = FY
+               End Sub)
+        Ui.Messages.Clear()
+        Try
+            Menu("ReportsToolStripMenuItem")
+            Dim rows = Ui.Run(Function()
+                                  Dim f = DefaultForm("frmETDSReport")
+                                  Ctl(Of RadioButton)(f, "radTDSSummaryReport").Checked = True
+                                  Ctl(Of Button)(f, "btnTransWise").PerformClick()
+                                  Dim sheet = Field(Of SheetView)(f, "sprSectionWiseReport_Sheet1")
+                                  Return Enumerable.Range(0, 3).Select(Function(r) Texts(sheet, r)).ToList()
+                              End Function)
+            Assert.True("AAAPS1234S" = rows(0)(0), String.Join(" | ", Ui.Messages) & " | " & String.Join("|", rows(0)))
+            ' Each row: deductee, section, payment, tax and rate, then its challan's number, date and BSR code.
+            Assert.Equal({"SUPPLIER ONE", "94C", "15/05/2026"}, rows(0).Skip(1).Take(3))
+            Assert.Equal({"12345", "07/06/2026", "0510308"}, rows(0).Skip(8).Take(3))
+            Assert.Equal({"25000 500", "50000 1000"}, rows.Take(2).Select(Function(r) Val(r(4)) & " " & Val(r(5))).OrderBy(Function(t) t))
+            Assert.Equal({"Total", "75000", "1500"}, {rows(2)(2), CStr(Val(rows(2)(4))), CStr(Val(rows(2)(5)))})
+        Finally
+            Deductor.CloseChildren()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub CorporateReportSumsTheChallansTaggedInTheReturn()
         Dim no = Deductor.Selected()
         TaggedChallan(no)
