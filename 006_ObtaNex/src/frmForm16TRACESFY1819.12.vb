@@ -42,16 +42,26 @@ Partial Public Class frmForm16TRACESFY1819
         Dim strAYSql As String = EscapeSqlText(Strings.Left(txtAY.Text, 4))
         Dim strFormTypeSql As String = EscapeSqlText(strFormType)
         ' The financial year comes from the first four characters of the AY. For example,
-        ' "2019-20" gives 2019 - 1 = 2018, so strFY is "2018-2019" and the table is
-        ' TDS_Form24QSalaryNew_2018_2019.
+        ' "2019-20" gives 2019 - 1 = 2018, so strFY is "2018-2019" and the table is the one the
+        ' 24Q Q4 annual salary computation (F12) saves, TDS_AnnualSalaryTDSTransaction_2018-2019
+        ' (on MySQL named with "_" for "-").
         strFY = CStr(Val(txtAY.Text.Substring(0, 4)) - 1) & "-" & txtAY.Text.Substring(0, 4)
-        strTable24Q = "TDS_Form24QSalaryNew_" & strFY.Replace("-", "_")
+        strTable24Q = "TDS_AnnualSalaryTDSTransaction_" & IIf(blnIsMySql, strFY.Replace("-", "_"), strFY)
         ' This check runs before the delete below, so a missing source table leaves any existing
         ' Part B rows untouched.
         If CheckTableExist(strTable24Q) = False Then
             MsgBox("No data found for Form 24Q - Quarter-4 for AY present in Form 16")
             Exit Sub
         End If
+        ' Its columns are read below under the annexure's names (totals as the computation adds them).
+        ' The computation saves only the total exempt u/s 10 (Allow10) and one other income, so the
+        ' section 10 heads and house property income read 0.
+        strTable24Q = "(Select *, ID As SrNo, SalaryAndAllow As SalaryA, Perquisites As SalaryB, ProfitInLieu As SalaryC, PrevEmplrTaxableAmt As PrevEmplrTaxableIncome, " &
+            "0 As TravelConcession10Of5, 0 As Gratuity10of10, 0 As CommutedPension10of10A, 0 As LeaveEncashment10Of10AA, 0 As HRA10of13A, 0 As OtherSection10Exempt, " &
+            "StandDeduction16ia As Ded16ia, EntertainmentTax As Ded16ii, ProfTax As Ded16iii, COALESCE(EntertainmentTax,0)+COALESCE(ProfTax,0)+COALESCE(StandDeduction16ia,0) As TotalDed16, " &
+            "COALESCE(TotalSalaryIncome,0)-(COALESCE(EntertainmentTax,0)+COALESCE(ProfTax,0)+COALESCE(StandDeduction16ia,0)) As IncomeChargeableSalary, 0 As HousePropertyIncome, " &
+            "GrossTotalIncome As GrossIncome, Ded80CCE As Ded80CCEAdmissible, COALESCE(Ded80CCE,0)+COALESCE(Ded80CCG,0)+COALESCE(DedChapVIA,0) As TotalDedVIA, TaxOnIncome As IncomeTax, " &
+            "TaxAfterRelief As NetTaxPayable, TDSPrevEmployer As PrevEmplrTDS From " & IIf(blnIsMySql, strTable24Q, "[" & strTable24Q & "]") & ") T"
         '--------------------------------------------------------------------
         '***Delete Record if already exist
         '------------------------------'---------------------------------------

@@ -1,5 +1,5 @@
 ' Form 16 from TRACES (main menu): Part A read from the TRACES text file (as unzipped from the
-' download), then Part B filled for the employee from the year's saved 24Q salary annexure.
+' download), then Part B filled for the employee from the 24Q return's annual salary computation.
 Public Class Form16TracesTests
     <Fact>
     Public Sub Form16Traces_PartAImportedAndPartBFilledFrom24Q()
@@ -15,15 +15,30 @@ Public Class Form16TracesTests
                        "59800", "0510001", "00017", ay & "-01-07", "F", "", "", "", "TRACESCERT1", "6"}
         Dim text = Path.Combine(Path.GetTempPath(), "h6traces-" & no & ".txt")
         File.WriteAllLines(text, {String.Join("^", header), String.Join("^", trailer), String.Join("^", payment)})
-        ' The year's 24Q salary annexure (the return's own table) for that employee.
-        Dim salary = "TDS_Form24QSalaryNew_" & fy.Replace("-", "_")
-        Dim amounts = {"SalaryA", "SalaryB", "SalaryC", "Allow10", "CommutedPension10of10A", "Gratuity10of10", "HRA10of13A", "LeaveEncashment10Of10AA", "TravelConcession10Of5", "OtherSection10Exempt",
-                       "Ded16ia", "Ded16ii", "Ded16iii", "TotalDed16", "IncomeChargeableSalary", "HousePropertyIncome", "OtherIncome", "GrossIncome", "Ded80CCEAdmissible", "TotalDedVIA",
-                       "TotalTaxableIncome", "IncomeTax", "Rebate87A", "Surcharge", "EduCess", "Relief89", "NetTaxPayable", "PrevEmplrTaxableIncome", "PrevEmplrTDS"}
-        Sql("Create Table If Not Exists " & salary & " (AssesseeNo bigint, ReturnType varchar(20), UpdationMode varchar(10), SrNo int, EmployeeName varchar(75), PAN varchar(10), " &
-            String.Join(", ", amounts.Select(Function(a) a & " double")) & ")")
-        Sql("Insert Into " & salary & " (AssesseeNo, ReturnType, SrNo, EmployeeName, PAN, SalaryA, TotalDed16, Ded16ia, IncomeChargeableSalary, GrossIncome, TotalTaxableIncome, IncomeTax, NetTaxPayable) " &
-            "Values (" & no & ", 'Original', 1, 'EMPLOYEE ONE', 'AAAPE1234E', 900000, 50000, 50000, 850000, 850000, 850000, 57500, 59800)")
+        ' The employee's salary for the year, entered in the 24Q return: the fourth quarter (from the
+        ' client list's Q4 label) and its annual salary computation (F12), saved with F5.
+        Dim q4 = SaveQuarter("lbl24Q4_Click", "frmSalaryTDSComputation", 59800,
+                             Sub(sheet, year)
+                                 sheet.Cells(2, 1).Value = "EMPLOYEE ONE"
+                                 sheet.Cells(2, 5).Value = "AAAPE1234E"
+                                 sheet.Cells(0, 1).Value = "15/01/" & year.Substring(5, 4)
+                                 sheet.Cells(1, 1).Value = "15/01/" & year.Substring(5, 4)
+                                 sheet.Cells(4, 1).Value = "192A"
+                                 sheet.Cells(5, 1).Value = 900000
+                                 sheet.Cells(2, 3).Value = 59800
+                             End Sub)
+        Ui.Run(Sub() Click(q4, "btnF12_Click"))
+        Dim annual = OpenForm("frmAnnualSalaryComputationFY1819")
+        Ui.Run(Sub()
+                   Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(annual, "sprEntry_Sheet1")
+                   sheet.Cells(0, 1).Value = "EMPLOYEE ONE"
+                   sheet.Cells(1, 1).Value = "Others"
+                   sheet.Cells(2, 1).Value = "AAAPE1234E"
+                   sheet.Cells(4, 1).Value = "01/04/" & fy.Substring(0, 4)
+                   sheet.Cells(5, 1).Value = "31/03/" & fy.Substring(5, 4)
+                   sheet.Cells(6, 1).Value = 900000
+                   Click(annual, "btnF5_Click")
+               End Sub)
         Ui.Messages.Clear()
         Ui.Run(Sub() Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form16TRACESFY1819ToolStripMenuItem").PerformClick())
         Dim f = OpenForm("frmForm16TRACESFY1819")
@@ -45,5 +60,7 @@ Public Class Form16TracesTests
                End Sub)
         Assert.Equal({"Part B Filled Successfully for selected employee (provided PAN is Valid)"}, Ui.Messages)
         Assert.Equal("900000", CStr(Sql("Select SalaryA From TDS_TRACES_Form_16New_PartB Where AssesseeNo=" & no & " And CertificateNo='TRACESCERT1'")))
+        ' less the standard deduction the computation worked out
+        Assert.Equal("850000", CStr(Sql("Select IncomeChargeableToSalary From TDS_TRACES_Form_16New_PartB Where AssesseeNo=" & no & " And CertificateNo='TRACESCERT1'")))
     End Sub
 End Class
