@@ -60,7 +60,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
             Else If sprStatus_Sheet1.Cells(0, 2).Value = True Then str24Q1ReturnType = "Original"
         ' VB And does not short-circuit, so CheckTableExist runs even when no return type was
         ' chosen. The block still runs only when both conditions hold.
-        If str24Q1ReturnType <> "" And CheckTableExist(strChallanTable24Q1) = True Then
+        If str24Q1ReturnType <> "" And CheckTableExist(strYearTable24Q) = True Then
             ' IfNull turns a NULL UpdationMode into '' so such rows are kept. Without it, NULL NOT
             ' IN ('Delete') is unknown in SQL and the row would be dropped. Rows with zero
             ' interest, no challan number or no deposit date never reach the loop.
@@ -126,7 +126,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         ' Quarter 2 of 24Q reads column 3 of rows 0 and 1. The steps are the same as in quarter 1.
         If sprStatus_Sheet1.Cells(1, 3).Value = True Then str24Q2ReturnType = "Revised" _
             Else If sprStatus_Sheet1.Cells(0, 3).Value = True Then str24Q2ReturnType = "Original"
-        If str24Q2ReturnType <> "" And CheckTableExist(strChallanTable24Q2) = True Then
+        If str24Q2ReturnType <> "" And CheckTableExist(strYearTable24Q) = True Then
             strQuery = "Select Interest,ChallanNo,BSRCode,DateOfDeposit From " & strChallanTable24Q2 _
                 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" _
                 & " And IfNull(UpdationMode,'') Not IN ('Delete') " _
@@ -168,7 +168,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         ' Quarter 3 of 24Q reads column 4. The steps are the same as in quarter 1.
         If sprStatus_Sheet1.Cells(1, 4).Value = True Then str24Q3ReturnType = "Revised" _
             Else If sprStatus_Sheet1.Cells(0, 4).Value = True Then str24Q3ReturnType = "Original"
-        If str24Q3ReturnType <> "" And CheckTableExist(strChallanTable24Q3) = True Then
+        If str24Q3ReturnType <> "" And CheckTableExist(strYearTable24Q) = True Then
             strQuery = "Select Interest,ChallanNo,BSRCode,DateOfDeposit From " & strChallanTable24Q3 _
                 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" _
                 & " And IfNull(UpdationMode,'') Not IN ('Delete') " _
@@ -211,7 +211,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         ' already added by quarters 1 to 3 are dropped.
         If sprStatus_Sheet1.Cells(1, 5).Value = True Then str24Q4ReturnType = "Revised" _
             Else If sprStatus_Sheet1.Cells(0, 5).Value = True Then str24Q4ReturnType = "Original"
-        If str24Q4ReturnType <> "" And CheckTableExist(strChallanTable24Q4) = True Then
+        If str24Q4ReturnType <> "" And CheckTableExist(strYearTable24Q) = True Then
             strQuery = "Select Interest,ChallanNo,BSRCode,DateOfDeposit From " & strChallanTable24Q4 _
                 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" _
                 & " And IfNull(UpdationMode,'') Not IN ('Delete') " _
@@ -254,7 +254,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         ' first, as for 24Q.
         If sprStatus_Sheet1.Cells(3, 2).Value = True Then str26Q1ReturnType = "Revised" _
             Else If sprStatus_Sheet1.Cells(2, 2).Value = True Then str26Q1ReturnType = "Original"
-        If str26Q1ReturnType <> "" And CheckTableExist(strChallanTable26Q1) = True Then
+        If str26Q1ReturnType <> "" And CheckTableExist(strYearTable26Q) = True Then
             ' 26Q tables name their columns differently. ChallanDDOSNo fills ChallanSrNo and
             ' BankBranchCodeReceiptNo fills BSRCode. The duplicate check therefore compares these
             ' values with the 24Q ChallanNo and BSRCode values.
@@ -299,7 +299,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         ' Quarter 2 of 26Q reads column 3 of rows 2 and 3.
         If sprStatus_Sheet1.Cells(3, 3).Value = True Then str26Q2ReturnType = "Revised" _
             Else If sprStatus_Sheet1.Cells(2, 3).Value = True Then str26Q2ReturnType = "Original"
-        If str26Q2ReturnType <> "" And CheckTableExist(strChallanTable26Q2) = True Then
+        If str26Q2ReturnType <> "" And CheckTableExist(strYearTable26Q) = True Then
             strQuery = "Select Interest,ChallanDDOSNo,BankBranchCodeReceiptNo,DateOfChallan From " & strChallanTable26Q2 _
                 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" _
                 & " And IfNull(UpdationMode,'') Not IN ('Delete') " _
@@ -341,7 +341,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         ' Quarter 3 of 26Q reads column 4 of rows 2 and 3.
         If sprStatus_Sheet1.Cells(3, 4).Value = True Then str26Q3ReturnType = "Revised" _
             Else If sprStatus_Sheet1.Cells(2, 4).Value = True Then str26Q3ReturnType = "Original"
-        If str26Q3ReturnType <> "" And CheckTableExist(strChallanTable26Q3) = True Then
+        If str26Q3ReturnType <> "" And CheckTableExist(strYearTable26Q) = True Then
             strQuery = "Select Interest,ChallanDDOSNo,BankBranchCodeReceiptNo,DateOfChallan From " & strChallanTable26Q3 _
                 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" _
                 & " And IfNull(UpdationMode,'') Not IN ('Delete') " _
@@ -383,7 +383,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         ' Quarter 4 of 26Q reads column 5 of rows 2 and 3.
         If sprStatus_Sheet1.Cells(3, 5).Value = True Then str26Q4ReturnType = "Revised" _
             Else If sprStatus_Sheet1.Cells(2, 5).Value = True Then str26Q4ReturnType = "Original"
-        If str26Q4ReturnType <> "" And CheckTableExist(strChallanTable26Q4) = True Then
+        If str26Q4ReturnType <> "" And CheckTableExist(strYearTable26Q) = True Then
             strQuery = "Select Interest,ChallanDDOSNo,BankBranchCodeReceiptNo,DateOfChallan From " & strChallanTable26Q4 _
                 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" _
                 & " And IfNull(UpdationMode,'') Not IN ('Delete') " _
@@ -426,7 +426,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         ' first.
         If sprStatus_Sheet1.Cells(5, 2).Value = True Then str27Q1ReturnType = "Revised" _
             Else If sprStatus_Sheet1.Cells(4, 2).Value = True Then str27Q1ReturnType = "Original"
-        If str27Q1ReturnType <> "" And CheckTableExist(strChallanTable27Q1) = True Then
+        If str27Q1ReturnType <> "" And CheckTableExist(strYearTable27Q) = True Then
             ' 27Q tables use ChallanNo, BankBranchCode and DateOfChallan. These fill ChallanSrNo,
             ' BSRCode and DateOfPayment for the duplicate check.
             strQuery = "Select Interest,ChallanNo,BankBranchCode,DateOfChallan From " & strChallanTable27Q1 _
@@ -470,7 +470,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         ' Quarter 2 of 27Q reads column 3 of rows 4 and 5.
         If sprStatus_Sheet1.Cells(5, 3).Value = True Then str27Q2ReturnType = "Revised" _
             Else If sprStatus_Sheet1.Cells(4, 3).Value = True Then str27Q2ReturnType = "Original"
-        If str27Q2ReturnType <> "" And CheckTableExist(strChallanTable27Q2) = True Then
+        If str27Q2ReturnType <> "" And CheckTableExist(strYearTable27Q) = True Then
             strQuery = "Select Interest,ChallanNo,BankBranchCode,DateOfChallan From " & strChallanTable27Q2 _
                 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" _
                 & " And IfNull(UpdationMode,'') Not IN ('Delete') " _
@@ -512,7 +512,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         ' Quarter 3 of 27Q reads column 4 of rows 4 and 5.
         If sprStatus_Sheet1.Cells(5, 4).Value = True Then str27Q3ReturnType = "Revised" _
             Else If sprStatus_Sheet1.Cells(4, 4).Value = True Then str27Q3ReturnType = "Original"
-        If str27Q3ReturnType <> "" And CheckTableExist(strChallanTable27Q3) = True Then
+        If str27Q3ReturnType <> "" And CheckTableExist(strYearTable27Q) = True Then
             strQuery = "Select Interest,ChallanNo,BankBranchCode,DateOfChallan From " & strChallanTable27Q3 _
                 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" _
                 & " And IfNull(UpdationMode,'') Not IN ('Delete') " _
@@ -554,7 +554,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         ' Quarter 4 of 27Q reads column 5 of rows 4 and 5.
         If sprStatus_Sheet1.Cells(5, 5).Value = True Then str27Q4ReturnType = "Revised" _
             Else If sprStatus_Sheet1.Cells(4, 5).Value = True Then str27Q4ReturnType = "Original"
-        If str27Q4ReturnType <> "" And CheckTableExist(strChallanTable27Q4) = True Then
+        If str27Q4ReturnType <> "" And CheckTableExist(strYearTable27Q) = True Then
             strQuery = "Select Interest,ChallanNo,BankBranchCode,DateOfChallan From " & strChallanTable27Q4 _
                 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" _
                 & " And IfNull(UpdationMode,'') Not IN ('Delete') " _
@@ -597,7 +597,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         ' first.
         If sprStatus_Sheet1.Cells(7, 2).Value = True Then str27EQ1ReturnType = "Revised" _
             Else If sprStatus_Sheet1.Cells(6, 2).Value = True Then str27EQ1ReturnType = "Original"
-        If str27EQ1ReturnType <> "" And CheckTableExist(strChallanTable27EQ1) = True Then
+        If str27EQ1ReturnType <> "" And CheckTableExist(strYearTable27EQ) = True Then
             ' 27EQ tables share the 27Q column names, so the same three columns feed the duplicate
             ' key.
             strQuery = "Select Interest,ChallanNo,BankBranchCode,DateOfChallan From " & strChallanTable27EQ1 _
@@ -641,7 +641,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         ' Quarter 2 of 27EQ reads column 3 of rows 6 and 7.
         If sprStatus_Sheet1.Cells(7, 3).Value = True Then str27EQ2ReturnType = "Revised" _
             Else If sprStatus_Sheet1.Cells(6, 3).Value = True Then str27EQ2ReturnType = "Original"
-        If str27EQ2ReturnType <> "" And CheckTableExist(strChallanTable27EQ2) = True Then
+        If str27EQ2ReturnType <> "" And CheckTableExist(strYearTable27EQ) = True Then
             strQuery = "Select Interest,ChallanNo,BankBranchCode,DateOfChallan From " & strChallanTable27EQ2 _
                 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" _
                 & " And IfNull(UpdationMode,'') Not IN ('Delete') " _
@@ -683,7 +683,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         ' Quarter 3 of 27EQ reads column 4 of rows 6 and 7.
         If sprStatus_Sheet1.Cells(7, 4).Value = True Then str27EQ3ReturnType = "Revised" _
             Else If sprStatus_Sheet1.Cells(6, 4).Value = True Then str27EQ3ReturnType = "Original"
-        If str27EQ3ReturnType <> "" And CheckTableExist(strChallanTable27EQ3) = True Then
+        If str27EQ3ReturnType <> "" And CheckTableExist(strYearTable27EQ) = True Then
             strQuery = "Select Interest,ChallanNo,BankBranchCode,DateOfChallan From " & strChallanTable27EQ3 _
                 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" _
                 & " And IfNull(UpdationMode,'') Not IN ('Delete') " _
@@ -726,7 +726,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         ' 26QB.
         If sprStatus_Sheet1.Cells(7, 5).Value = True Then str27EQ4ReturnType = "Revised" _
             Else If sprStatus_Sheet1.Cells(6, 5).Value = True Then str27EQ4ReturnType = "Original"
-        If str27EQ4ReturnType <> "" And CheckTableExist(strChallanTable27EQ4) = True Then
+        If str27EQ4ReturnType <> "" And CheckTableExist(strYearTable27EQ) = True Then
             strQuery = "Select Interest,ChallanNo,BankBranchCode,DateOfChallan From " & strChallanTable27EQ4 _
                 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" _
                 & " And IfNull(UpdationMode,'') Not IN ('Delete') " _

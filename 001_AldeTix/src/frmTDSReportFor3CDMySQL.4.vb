@@ -44,7 +44,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
 
         ' Nothing is inserted when neither box is ticked or the quarter's table does not exist.
         ' Because `And` evaluates both sides, CheckTableExist runs even for an unticked quarter.
-        If str24Q1ReturnType <> "" And GalreRen_TDS.CheckTableExist(strTable24Q1) = True Then
+        If str24Q1ReturnType <> "" And GalreRen_TDS.CheckTableExist(strYearTable24Q) = True Then
             ' The table name is joined into the text because an identifier cannot be passed as a
             ' parameter. FY is taken from the form so the staging rows match the filters of the
             ' later read-back and delete. Rows whose UpdationMode is 'Delete' are left out. IfNull
@@ -73,7 +73,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         ElseIf (sprStatus_Sheet1.Cells(0, 3).Value = True) Then
             str24Q2ReturnType = "Original"
         End If
-        If str24Q2ReturnType <> "" And GalreRen_TDS.CheckTableExist(strTable24Q2) = True Then
+        If str24Q2ReturnType <> "" And GalreRen_TDS.CheckTableExist(strYearTable24Q) = True Then
             strSQL = "Insert INTO TDS_TDSTCSSummary_3CD " &
                      " (AssesseeNo,FY,SectionCode) Select Distinct AssesseeNo, @FY, SectionCode " &
                      " From " & strTable24Q2 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
@@ -94,7 +94,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         ElseIf (sprStatus_Sheet1.Cells(0, 4).Value = True) Then
             str24Q3ReturnType = "Original"
         End If
-        If str24Q3ReturnType <> "" And GalreRen_TDS.CheckTableExist(strTable24Q3) = True Then
+        If str24Q3ReturnType <> "" And GalreRen_TDS.CheckTableExist(strYearTable24Q) = True Then
             strSQL = "Insert INTO TDS_TDSTCSSummary_3CD " &
                      " (AssesseeNo,FY,SectionCode) Select Distinct AssesseeNo, @FY, SectionCode " &
                      " From " & strTable24Q3 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
@@ -115,7 +115,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         ElseIf (sprStatus_Sheet1.Cells(0, 5).Value = True) Then
             str24Q4ReturnType = "Original"
         End If
-        If str24Q4ReturnType <> "" And GalreRen_TDS.CheckTableExist(strTable24Q4) = True Then
+        If str24Q4ReturnType <> "" And GalreRen_TDS.CheckTableExist(strYearTable24Q) = True Then
             strSQL = "Insert INTO TDS_TDSTCSSummary_3CD " &
                       " (AssesseeNo,FY,SectionCode) Select Distinct AssesseeNo, @FY, SectionCode " &
                       " From " & strTable24Q4 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
@@ -136,7 +136,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         ElseIf (sprStatus_Sheet1.Cells(2, 2).Value = True) Then
             str26Q1ReturnType = "Original"
         End If
-        If str26Q1ReturnType <> "" And GalreRen_TDS.CheckTableExist(strTable26Q1) = True Then
+        If str26Q1ReturnType <> "" And GalreRen_TDS.CheckTableExist(strYearTable26Q) = True Then
             strSQL = "Insert INTO TDS_TDSTCSSummary_3CD " &
                      " (AssesseeNo,FY,SectionCode) Select Distinct AssesseeNo, @FY, SectionCode " &
                      " From " & strTable26Q1 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
@@ -156,7 +156,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         ElseIf (sprStatus_Sheet1.Cells(2, 3).Value = True) Then
             str26Q2ReturnType = "Original"
         End If
-        If str26Q2ReturnType <> "" And GalreRen_TDS.CheckTableExist(strTable26Q2) = True Then
+        If str26Q2ReturnType <> "" And GalreRen_TDS.CheckTableExist(strYearTable26Q) = True Then
             strSQL = "Insert INTO TDS_TDSTCSSummary_3CD " &
                      " (AssesseeNo,FY,SectionCode) Select Distinct AssesseeNo, @FY, SectionCode " &
                      " From " & strTable26Q2 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
@@ -176,7 +176,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         ElseIf (sprStatus_Sheet1.Cells(2, 4).Value = True) Then
             str26Q3ReturnType = "Original"
         End If
-        If str26Q3ReturnType <> "" And GalreRen_TDS.CheckTableExist(strTable26Q3) = True Then
+        If str26Q3ReturnType <> "" And GalreRen_TDS.CheckTableExist(strYearTable26Q) = True Then
             strSQL = "Insert INTO TDS_TDSTCSSummary_3CD " &
                      " (AssesseeNo,FY,SectionCode) Select Distinct AssesseeNo, @FY, SectionCode " &
                      " From " & strTable26Q3 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
@@ -196,7 +196,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         ElseIf (sprStatus_Sheet1.Cells(2, 5).Value = True) Then
             str26Q4ReturnType = "Original"
         End If
-        If str26Q4ReturnType <> "" And GalreRen_TDS.CheckTableExist(strTable26Q4) = True Then
+        If str26Q4ReturnType <> "" And GalreRen_TDS.CheckTableExist(strYearTable26Q) = True Then
             strSQL = "Insert INTO TDS_TDSTCSSummary_3CD " &
                       " (AssesseeNo,FY,SectionCode) Select Distinct AssesseeNo, @FY, SectionCode " &
                       " From " & strTable26Q4 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
@@ -217,7 +217,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         ElseIf (sprStatus_Sheet1.Cells(4, 2).Value = True) Then
             str27Q1ReturnType = "Original"
         End If
-        If str27Q1ReturnType <> "" And GalreRen_TDS.CheckTableExist(strTable27Q1) = True Then
+        If str27Q1ReturnType <> "" And GalreRen_TDS.CheckTableExist(strYearTable27Q) = True Then
             strSQL = "Insert INTO TDS_TDSTCSSummary_3CD " &
                      " (AssesseeNo,FY,SectionCode) Select Distinct AssesseeNo, @FY, SectionCode " &
                      " From " & strTable27Q1 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
@@ -237,7 +237,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         ElseIf (sprStatus_Sheet1.Cells(4, 3).Value = True) Then
             str27Q2ReturnType = "Original"
         End If
-        If str27Q2ReturnType <> "" And GalreRen_TDS.CheckTableExist(strTable27Q2) = True Then
+        If str27Q2ReturnType <> "" And GalreRen_TDS.CheckTableExist(strYearTable27Q) = True Then
             strSQL = "Insert INTO TDS_TDSTCSSummary_3CD " &
                      " (AssesseeNo,FY,SectionCode) Select Distinct AssesseeNo, @FY, SectionCode " &
                      " From " & strTable27Q2 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
@@ -257,7 +257,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         ElseIf (sprStatus_Sheet1.Cells(4, 4).Value = True) Then
             str27Q3ReturnType = "Original"
         End If
-        If str27Q3ReturnType <> "" And GalreRen_TDS.CheckTableExist(strTable27Q3) = True Then
+        If str27Q3ReturnType <> "" And GalreRen_TDS.CheckTableExist(strYearTable27Q) = True Then
             strSQL = "Insert INTO TDS_TDSTCSSummary_3CD " &
                      " (AssesseeNo,FY,SectionCode) Select Distinct AssesseeNo, @FY, SectionCode " &
                      " From " & strTable27Q3 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
@@ -277,7 +277,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         ElseIf (sprStatus_Sheet1.Cells(4, 5).Value = True) Then
             str27Q4ReturnType = "Original"
         End If
-        If str27Q4ReturnType <> "" And GalreRen_TDS.CheckTableExist(strTable27Q4) = True Then
+        If str27Q4ReturnType <> "" And GalreRen_TDS.CheckTableExist(strYearTable27Q) = True Then
             strSQL = "Insert INTO TDS_TDSTCSSummary_3CD " &
                      " (AssesseeNo,FY,SectionCode) Select Distinct AssesseeNo, @FY, SectionCode " &
                      " From " & strTable27Q4 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
@@ -299,7 +299,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         ElseIf (sprStatus_Sheet1.Cells(6, 2).Value = True) Then
             str27EQ1ReturnType = "Original"
         End If
-        If str27EQ1ReturnType <> "" And GalreRen_TDS.CheckTableExist(strTable27EQ1) = True Then
+        If str27EQ1ReturnType <> "" And GalreRen_TDS.CheckTableExist(strYearTable27EQ) = True Then
             ' 27EQ tables hold collection codes, which go into the same SectionCode column. This
             ' puts collection sections alongside deduction sections in the summary.
             strSQL = "Insert INTO TDS_TDSTCSSummary_3CD " &
@@ -321,7 +321,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         ElseIf (sprStatus_Sheet1.Cells(6, 3).Value = True) Then
             str27EQ2ReturnType = "Original"
         End If
-        If str27EQ2ReturnType <> "" And GalreRen_TDS.CheckTableExist(strTable27EQ2) = True Then
+        If str27EQ2ReturnType <> "" And GalreRen_TDS.CheckTableExist(strYearTable27EQ) = True Then
             strSQL = "Insert INTO TDS_TDSTCSSummary_3CD " &
                      " (AssesseeNo,FY,SectionCode) Select Distinct AssesseeNo, @FY, CollectionCode " &
                      " From " & strTable27EQ2 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
@@ -341,7 +341,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         ElseIf (sprStatus_Sheet1.Cells(6, 4).Value = True) Then
             str27EQ3ReturnType = "Original"
         End If
-        If str27EQ3ReturnType <> "" And GalreRen_TDS.CheckTableExist(strTable27EQ3) = True Then
+        If str27EQ3ReturnType <> "" And GalreRen_TDS.CheckTableExist(strYearTable27EQ) = True Then
             strSQL = "Insert INTO TDS_TDSTCSSummary_3CD " &
                      " (AssesseeNo,FY,SectionCode) Select Distinct AssesseeNo, @FY, CollectionCode " &
                      " From " & strTable27EQ3 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
@@ -361,7 +361,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         ElseIf (sprStatus_Sheet1.Cells(6, 5).Value = True) Then
             str27EQ4ReturnType = "Original"
         End If
-        If str27EQ4ReturnType <> "" And GalreRen_TDS.CheckTableExist(strTable27EQ4) = True Then
+        If str27EQ4ReturnType <> "" And GalreRen_TDS.CheckTableExist(strYearTable27EQ) = True Then
             strSQL = "Insert INTO TDS_TDSTCSSummary_3CD " &
                      " (AssesseeNo,FY,SectionCode) Select Distinct AssesseeNo, @FY, CollectionCode " &
                      " From " & strTable27EQ4 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &

@@ -27,7 +27,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
             ' A quarter is skipped when it has no return type or its table does not exist. Missing
             ' quarters add nothing and raise no error. All four quarter blocks below repeat the
             ' same seven queries, so a change to one filter must be made in all four.
-            If str24Q1ReturnType <> "" And CheckTableExist(strTable24Q1) = True Then
+            If str24Q1ReturnType <> "" And CheckTableExist(strYearTable24Q) = True Then
                 ' Total paid takes every non-deleted row of the section, whatever its Reason or
                 ' tax amount. IfNull keeps rows with a NULL UpdationMode, which a bare Not IN
                 ' would drop.
@@ -173,7 +173,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
 
             ' Second quarter. The queries are the same as the first quarter's, run against
             ' strTable24Q2 with str24Q2ReturnType.
-            If str24Q2ReturnType <> "" And CheckTableExist(strTable24Q2) = True Then
+            If str24Q2ReturnType <> "" And CheckTableExist(strYearTable24Q) = True Then
                 strSQL = "Select IfNull(Sum(AmountPaid),0) as TotalAmtPaymentOrReceipt From " & strTable24Q2 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" _
                          & " And IfNull(UpdationMode,'') Not IN ('Delete') " _
                          & " And SectionCode = @SectionCode"
@@ -289,7 +289,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
 
             ' Third quarter. The queries are the same as the first quarter's, run against
             ' strTable24Q3 with str24Q3ReturnType.
-            If str24Q3ReturnType <> "" And CheckTableExist(strTable24Q3) = True Then
+            If str24Q3ReturnType <> "" And CheckTableExist(strYearTable24Q) = True Then
                 strSQL = "Select IfNull(Sum(AmountPaid),0) as TotalAmtPaymentOrReceipt From " & strTable24Q3 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" _
                          & " And IfNull(UpdationMode,'') Not IN ('Delete') " _
                          & " And SectionCode = @SectionCode"
@@ -405,7 +405,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
 
             ' Fourth quarter. The queries are the same as the first quarter's, run against
             ' strTable24Q4 with str24Q4ReturnType.
-            If str24Q4ReturnType <> "" And CheckTableExist(strTable24Q4) = True Then
+            If str24Q4ReturnType <> "" And CheckTableExist(strYearTable24Q) = True Then
                 strSQL = "Select IfNull(Sum(AmountPaid),0) as TotalAmtPaymentOrReceipt From " & strTable24Q4 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" _
                          & " And IfNull(UpdationMode,'') Not IN ('Delete') " _
                          & " And SectionCode = @SectionCode"

@@ -45,7 +45,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         If lst26QSec.Contains(strSection.Trim) Then
             ' VB's And evaluates both sides, so CheckTableExist runs even when the quarter's
             ' return type is empty. The block runs only when both conditions hold.
-            If str26Q1ReturnType <> "" And CheckTableExist(strTable26Q1) Then
+            If str26Q1ReturnType <> "" And CheckTableExist(strYearTable26Q) Then
                 ' The table name is joined into the text because a parameter can stand only for a
                 ' value, not for a table name. Each SQL piece starts with a space so the joined
                 ' parts keep their keywords apart. This first total counts every row not marked
@@ -196,7 +196,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
             ' Quarter 2 runs the same seven queries against strTable26Q2 with str26Q2ReturnType
             ' and adds into the same totals. A change to one quarter's filters has to be made in
             ' all four, or the yearly figures mix different rules.
-            If str26Q2ReturnType <> "" And CheckTableExist(strTable26Q2) Then
+            If str26Q2ReturnType <> "" And CheckTableExist(strYearTable26Q) Then
                 str = "Select IfNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt From " & strTable26Q2 _
                 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" _
                 & " And IfNull(UpdationMode,'') Not IN ('Delete') " _
@@ -311,7 +311,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
             End If
             ' Quarter 3 repeats the seven queries against strTable26Q3 with str26Q3ReturnType. Its
             ' filters must stay in step with the other quarters.
-            If str26Q3ReturnType <> "" And CheckTableExist(strTable26Q3) Then
+            If str26Q3ReturnType <> "" And CheckTableExist(strYearTable26Q) Then
                 str = "Select IfNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt From " & strTable26Q3 _
                 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" _
                 & " And IfNull(UpdationMode,'') Not IN ('Delete') " _
@@ -426,7 +426,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
             End If
             ' Quarter 4 repeats the seven queries against strTable26Q4 with str26Q4ReturnType. Its
             ' filters must stay in step with the other quarters.
-            If str26Q4ReturnType <> "" And CheckTableExist(strTable26Q4) Then
+            If str26Q4ReturnType <> "" And CheckTableExist(strYearTable26Q) Then
                 str = "Select IfNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt From " & strTable26Q4 _
                 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" _
                 & " And IfNull(UpdationMode,'') Not IN ('Delete') " _

@@ -43,7 +43,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
             ' VB And does not short-circuit, so CheckTableExist runs even when the return type is
             ' empty. A quarter with no return type or no table is skipped and adds nothing, while
             ' the other quarters still add.
-            If str27Q1ReturnType <> "" And TaxPro_TDS.CheckTableExist(strTable27Q1) = True Then
+            If str27Q1ReturnType <> "" And TaxPro_TDS.CheckTableExist(strYearTable27Q) = True Then
                 ' The total paid has no reason or deduction filter, so every live row counts.
                 ' IfNull on UpdationMode keeps rows with no mode; without it NULL NOT IN gives
                 ' unknown and drops them. Only the exact value 'Delete' is excluded. An aggregate
@@ -224,7 +224,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
             ' Repeats the first-quarter block with the second-quarter table and return type. Any
             ' change to a filter or column has to be repeated in all four quarter blocks, or the
             ' quarters will be summed on different rules.
-            If str27Q2ReturnType <> "" And TaxPro_TDS.CheckTableExist(strTable27Q2) = True Then
+            If str27Q2ReturnType <> "" And TaxPro_TDS.CheckTableExist(strYearTable27Q) = True Then
                 strSQL = "Select IfNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt" _
                                                        & " From " & strTable27Q2 _
                                                        & " Where AssesseeNo = @AssesseeNo" _
@@ -371,7 +371,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
 
             ' Third-quarter block; same filters as the first quarter, with strTable27Q3 and
             ' str27Q3ReturnType.
-            If str27Q3ReturnType <> "" And TaxPro_TDS.CheckTableExist(strTable27Q3) = True Then
+            If str27Q3ReturnType <> "" And TaxPro_TDS.CheckTableExist(strYearTable27Q) = True Then
                 strSQL = "Select IfNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt" _
                                                        & " From " & strTable27Q3 _
                                                        & " Where AssesseeNo = @AssesseeNo" _
@@ -518,7 +518,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
 
             ' Fourth-quarter block; same filters as the first quarter, with strTable27Q4 and
             ' str27Q4ReturnType.
-            If str27Q4ReturnType <> "" And TaxPro_TDS.CheckTableExist(strTable27Q4) = True Then
+            If str27Q4ReturnType <> "" And TaxPro_TDS.CheckTableExist(strYearTable27Q) = True Then
                 strSQL = "Select IfNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt" _
                                                        & " From " & strTable27Q4 _
                                                        & " Where AssesseeNo = @AssesseeNo" _

@@ -38,7 +38,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
             ' A quarter is read only when its return type is set and its table exists. VB's And
             ' evaluates both sides, so CheckTableExist is called even when the return type is
             ' empty.
-            If str27EQ1ReturnType <> "" And CheckTableExist(strTable27EQ1) Then
+            If str27EQ1ReturnType <> "" And CheckTableExist(strYearTable27EQ) Then
 
                 ' The receipt total takes every non-deleted row of the code, whatever its reason
                 ' or tax. IfNull on UpdationMode keeps rows whose mode is NULL, because NULL Not
@@ -159,7 +159,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
 
             ' Second quarter: the same seven queries run against strTable27EQ2 with its own return
             ' type, adding into the same totals.
-            If str27EQ2ReturnType <> "" And CheckTableExist(strTable27EQ2) Then
+            If str27EQ2ReturnType <> "" And CheckTableExist(strYearTable27EQ) Then
 
                 strSQL = "Select IfNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt From " & strTable27EQ2 & " Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And IfNull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like CONCAT(@CollectionCode,'%')"
                 Call CheckDatabaseConnection()
@@ -255,7 +255,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
 
             ' Third quarter: the same seven queries run against strTable27EQ3, adding into the
             ' same totals.
-            If str27EQ3ReturnType <> "" And CheckTableExist(strTable27EQ3) Then
+            If str27EQ3ReturnType <> "" And CheckTableExist(strYearTable27EQ) Then
 
                 strSQL = "Select IfNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt From " & strTable27EQ3 & " Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And IfNull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like CONCAT(@CollectionCode,'%')"
                 Call CheckDatabaseConnection()
@@ -351,7 +351,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
 
             ' Fourth quarter: the same seven queries run against strTable27EQ4, adding into the
             ' same totals.
-            If str27EQ4ReturnType <> "" And CheckTableExist(strTable27EQ4) Then
+            If str27EQ4ReturnType <> "" And CheckTableExist(strYearTable27EQ) Then
 
                 strSQL = "Select IfNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt From " & strTable27EQ4 & " Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And IfNull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like CONCAT(@CollectionCode,'%')"
                 Call CheckDatabaseConnection()

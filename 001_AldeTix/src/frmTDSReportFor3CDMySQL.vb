@@ -53,6 +53,8 @@ Partial Public Class frmTDSReportFor3CDMySQL
     Dim strTable27EQ2 As String
     Dim strTable27EQ3 As String
     Dim strTable27EQ4 As String
+    ' The year tables the quarters above are read from (frmTDSReportFor3CD_Load).
+    Dim strYearTable24Q, strYearTable26Q, strYearTable27Q, strYearTable27EQ As String
 
     ''' <summary>
     ''' Sixteen fields, one per form (24Q, 26Q, 27Q, 27EQ) and quarter, matching the table fields

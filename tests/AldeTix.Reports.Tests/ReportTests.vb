@@ -137,6 +137,37 @@ Public Class ReportTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub TDSReportFor3CDShowsTheForm140ReturnUnderItsSection()
+        Dim no = Deductor.Selected()
+        ' Two 94C rows of Q1 saved through Form 140 and tagged to their challan; the client list
+        ' then ticks the quarter, which the report's status grid takes.
+        TaggedChallan(no)
+        Ui.Run(Sub()
+                   Dim list = DefaultForm("frmAssesseeIndex")
+                   Click(Ctl(Of ListView)(list, "lstList"))
+                   Ctl(Of ComboBox)(list, "cboFY").Text = FY
+               End Sub)
+        Ui.Messages.Clear()
+        Try
+            Menu("TDSReportFor3CDToolStripMenuItem7")
+            Dim rows = Ui.Run(Function()
+                                  Dim f = DefaultForm("frmTDSReportFor3CDMySQL")
+                                  Ctl(Of ComboBox)(f, "cboReportType").SelectedIndex = 0
+                                  Ctl(Of ComboBox)(f, "cboGenerateFrom").SelectedIndex = 0
+                                  Ctl(Of Button)(f, "btnGenerateTDSSummaryReport").PerformClick()
+                                  Dim sheet = Field(Of SheetView)(f, "sprTDSReport_Sheet1")
+                                  Return Enumerable.Range(0, sheet.RowCount).Select(Function(r) Texts(sheet, r)).ToList()
+                              End Function)
+            ' The 94C rows make the 194C line: paid, tax deducted, none of it left undeposited.
+            Dim row = rows.FirstOrDefault(Function(r) r(1) = "194C")
+            Assert.True(row IsNot Nothing, String.Join(" | ", Ui.Messages) & " | " & String.Join(" | ", rows.Select(Function(r) String.Join(",", r))))
+            Assert.Equal({"75000", "1500", "0"}, {CStr(Val(row(3))), CStr(Val(row(6))), CStr(Val(row(9)))})
+        Finally
+            Deductor.CloseChildren()
+        End Try
+    End Sub
+
     ''' <summary>Two Form 140 deductee rows saved through the return and a challan prepared for them, its deposit typed into the challan grid and saved.</summary>
     Private Shared Sub TaggedChallan(no As Long)
         Returns.Clear(no)
