@@ -57,10 +57,13 @@ Partial Public Class frmForm131_16A
         strSQL = "Select Address1, Address2, Address3, Pin,Upper(PAN) as PAN1  from TDS_DeducteeDetails Where AssesseeNo = " & lblAssesseeNo.Text & " And FormNo ='26Q' "
         dtDeducteeAddress = Connect.GetTable(strSQL)
 
+        ' The return's year table: 001's Form 140, or 006's 26Q form, which names it with the year as
+        ' shown (the file is linked into 006).
+        Dim tblYear As String = If(Me.GetType.Namespace = "ObtaNex", "TDS_NonSalaryTDSTransaction_" & frmAssesseeIndex.cboFY.Text, "TDSForm140_NonSalaryTDSTransaction_" & strTaxYear)
         If Not blnIsMySql Then
-            strCertificateTable = "[TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "]"
+            strCertificateTable = "[" & tblYear & "]"
         Else
-            strCertificateTable = "`TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "`"
+            strCertificateTable = "`" & tblYear & "`"
         End If
         strChallanTable = "TDS_ComputationChallan"
 

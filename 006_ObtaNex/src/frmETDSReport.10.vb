@@ -38,12 +38,12 @@ Partial Public Class frmETDSReport
         Dim strCurFile As String
         Dim objWriter As System.IO.StreamWriter
 
-        ' Each hyphen in the chosen year becomes an underscore so the year can form part of a
-        ' table name such as TDS_Form26QTDS_<year>_Q1.
-        strFY = frmAssesseeIndex.cboFY.Text.Replace("-", "_")
+        ' The 26Q return keeps its rows in one table per year (the year as it stands, so the name
+        ' is quoted), the quarter in its Quarter column.
+        strFY = frmAssesseeIndex.cboFY.Text
         ' All four quarter queries share this column list, so the header row fits every quarter.
-        ' The names must match the table columns exactly, spelling included.
-        sqlFld = "ChallanRowNo,DudecteeCode,DudecteePAN,DudecteeName,SectionCode,DateOfCredit,AmountOfPayment,LastTotalTaxDeducted,TotalTaxDeducted,LastTotalTaxDeposited,TotalTaxDeposited,DateOfTDS,RateOfTDS,AmtSec194NF20L,AmtSec194NF1Crore,AmtSec194N,ReasonForNonDed,NumberOfCertificate"
+        ' The year table's columns are read under these names, which head the file.
+        sqlFld = "TagedChallanID As ChallanRowNo,DeducteeCode As DudecteeCode,PAN As DudecteePAN,DeducteeName As DudecteeName,TDSSection As SectionCode,PaymentDate As DateOfCredit,AmountPaid As AmountOfPayment,LastTotalTDSDeducted As LastTotalTaxDeducted,TotalTDS As TotalTaxDeducted,LastTotalTDSDeposited As LastTotalTaxDeposited,TotalTDS As TotalTaxDeposited,DeductionDate As DateOfTDS,Rate As RateOfTDS,AmtSec194NF20L,AmtSec194NF1Crore,AmtSec194N,ReasonForDeduction As ReasonForNonDed,CertNo As NumberOfCertificate"
 
 
         If blnIsMySql = False Then
@@ -56,7 +56,7 @@ Partial Public Class frmETDSReport
             RS3 = New DataTable
 
 
-            strTableName = "TDS_Form26QTDS_" & strFY & "_Q1"
+            strTableName = "TDS_NonSalaryTDSTransaction_" & strFY
             If CheckTableExist(strTableName) = True Then
 
                 ' Grid row 2 marks Original and row 3 marks Revised; columns 2 to 5 are quarters 1
@@ -65,52 +65,52 @@ Partial Public Class frmETDSReport
 
                     ' Val turns the label text into a number, giving 0 when the text does not
                     ' begin with digits, so only a number is placed in the filter.
-                    SQL = "select " & sqlFld & " from [" & strTableName & "] " & " where AssesseeNo=" & Val(Me.lblAssesseeNo.Text) & " and ReturnType='Original' order by DudecteeName"
+                    SQL = "select " & sqlFld & " from [" & strTableName & "] " & " where AssesseeNo=" & Val(Me.lblAssesseeNo.Text) & " and Quarter='Q1' and ReturnType='Original' order by DudecteeName"
                     RS = GetTable(SQL)
 
                 ElseIf sprStatus_Sheet1.Cells(3, 2).Value = True Then
 
 
-                    SQL = "select " & sqlFld & " from [" & strTableName & "] " & " where AssesseeNo=" & Val(Me.lblAssesseeNo.Text) & " and ReturnType='Revised' order by DudecteeName"
+                    SQL = "select " & sqlFld & " from [" & strTableName & "] " & " where AssesseeNo=" & Val(Me.lblAssesseeNo.Text) & " and Quarter='Q1' and ReturnType='Revised' order by DudecteeName"
                     RS = GetTable(SQL)
                 End If
 
             End If
 
-            strTableName = "TDS_Form26QTDS_" & strFY & "_Q2"
+            strTableName = "TDS_NonSalaryTDSTransaction_" & strFY
             If CheckTableExist(strTableName) = True Then
                 If sprStatus_Sheet1.Cells(2, 3).Value = True Then
-                    SQL = "select " & sqlFld & " from [" & strTableName & "] " & " where AssesseeNo=" & Val(Me.lblAssesseeNo.Text) & " and ReturnType='Original' order by DudecteeName"
+                    SQL = "select " & sqlFld & " from [" & strTableName & "] " & " where AssesseeNo=" & Val(Me.lblAssesseeNo.Text) & " and Quarter='Q2' and ReturnType='Original' order by DudecteeName"
                     RS1 = GetTable(SQL)
 
                 ElseIf sprStatus_Sheet1.Cells(3, 3).Value = True Then
-                    SQL = "select " & sqlFld & " from [" & strTableName & "] " & " where AssesseeNo=" & Val(Me.lblAssesseeNo.Text) & " and ReturnType='Revised' order by DudecteeName"
+                    SQL = "select " & sqlFld & " from [" & strTableName & "] " & " where AssesseeNo=" & Val(Me.lblAssesseeNo.Text) & " and Quarter='Q2' and ReturnType='Revised' order by DudecteeName"
                     RS1 = GetTable(SQL)
 
                 End If
             End If
 
-            strTableName = "TDS_Form26QTDS_" & strFY & "_Q3"
+            strTableName = "TDS_NonSalaryTDSTransaction_" & strFY
             If CheckTableExist(strTableName) = True Then
                 If sprStatus_Sheet1.Cells(2, 4).Value = True Then
-                    SQL = "select " & sqlFld & " from [" & strTableName & "] " & " where AssesseeNo=" & Val(Me.lblAssesseeNo.Text) & " and ReturnType='Original' order by DudecteeName"
+                    SQL = "select " & sqlFld & " from [" & strTableName & "] " & " where AssesseeNo=" & Val(Me.lblAssesseeNo.Text) & " and Quarter='Q3' and ReturnType='Original' order by DudecteeName"
                     RS2 = GetTable(SQL)
 
                 ElseIf sprStatus_Sheet1.Cells(3, 4).Value = True Then
-                    SQL = "select " & sqlFld & " from [" & strTableName & "] " & " where AssesseeNo=" & Val(Me.lblAssesseeNo.Text) & " and ReturnType='Revised' order by DudecteeName"
+                    SQL = "select " & sqlFld & " from [" & strTableName & "] " & " where AssesseeNo=" & Val(Me.lblAssesseeNo.Text) & " and Quarter='Q3' and ReturnType='Revised' order by DudecteeName"
                     RS2 = GetTable(SQL)
 
                 End If
             End If
 
-            strTableName = "TDS_Form26QTDS_" & strFY & "_Q4"
+            strTableName = "TDS_NonSalaryTDSTransaction_" & strFY
             If CheckTableExist(strTableName) = True Then
                 If sprStatus_Sheet1.Cells(2, 5).Value = True Then
-                    SQL = "select " & sqlFld & " from [" & strTableName & "] " & " where AssesseeNo=" & Val(Me.lblAssesseeNo.Text) & " and ReturnType='Original' order by DudecteeName"
+                    SQL = "select " & sqlFld & " from [" & strTableName & "] " & " where AssesseeNo=" & Val(Me.lblAssesseeNo.Text) & " and Quarter='Q4' and ReturnType='Original' order by DudecteeName"
                     RS3 = GetTable(SQL)
 
                 ElseIf sprStatus_Sheet1.Cells(3, 5).Value = True Then
-                    SQL = "select " & sqlFld & " from [" & strTableName & "] " & " where AssesseeNo=" & Val(Me.lblAssesseeNo.Text) & " and ReturnType='Revised' order by DudecteeName"
+                    SQL = "select " & sqlFld & " from [" & strTableName & "] " & " where AssesseeNo=" & Val(Me.lblAssesseeNo.Text) & " and Quarter='Q4' and ReturnType='Revised' order by DudecteeName"
                     RS3 = GetTable(SQL)
 
                 End If

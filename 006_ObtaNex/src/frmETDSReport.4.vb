@@ -37,7 +37,7 @@ Partial Public Class frmETDSReport
                 Connect.RunSql(SQLCommand)
             End If
         Else
-            SQLCommand = "CREATE TABLE  IF NOT EXISTS " & TableName & "(AssesseeNo bigint NULL,PAN nvarchar(50) NULL,DeducteeName nvarchar(500) NULL,Quarter nvarchar(50) NULL,ReturnType nvarchar(50) NULL,SectionCode nvarchar(500) NULL,TotalPaymentMade Double NULL,TotalTDSDeducted Double NULL,FormNo nvarchar(50) NULL,PaymentDate nvarchar(20) NULL)"
+            SQLCommand = "CREATE TABLE  IF NOT EXISTS " & TableName & "(AssesseeNo bigint NULL,PAN nvarchar(50) NULL,DeducteeName nvarchar(500) NULL,Quarter nvarchar(50) NULL,ReturnType nvarchar(50) NULL,SectionCode nvarchar(500) NULL,TotalPaymentMade Double NULL,TotalTDSDeducted Double NULL,FormNo nvarchar(50) NULL,BSRCode nvarchar(50) NULL,PaymentDate nvarchar(20) NULL)"
             Connect.RunSql(SQLCommand)
         End If
 

@@ -24,8 +24,8 @@ Partial Public Class frmETDSReport
     ''' the status grid, it copies that form and quarter's deductee rows, joined to their challan
     ''' rows, into the summary table. Finally it loads the table into sprSectionWiseReport and
     ''' inserts a grey Total row after each PAN group. In the status grid, columns 2 to 5 are Q1 to
-    ''' Q4. Each form owns two rows: the first is Original and the second is Revised. Which form
-    ''' owns which pair of rows depends on the blnIsMySql branch.
+    ''' Q4. Each form owns two rows, as the grid labels them: the first is Original and the second
+    ''' is Revised.
     ''' </summary>
     Private Sub btnTransWise_Click(sender As Object, e As EventArgs) Handles btnTransWise.Click
         Dim Query As String
@@ -39,10 +39,15 @@ Partial Public Class frmETDSReport
         sprSectionWiseReport.Visible = True
 
         Dim FY As String
-        ' Hyphens become underscores because the year is spliced into table names of the form
-        ' TDS_Form26QTDS_<FY>_Q1. The same text builds the challan table names, so both tables of
-        ' a quarter must follow this naming.
-        FY = frmAssesseeIndex.cboFY.Text.Replace("-", "_")
+        ' The returns keep each form's rows in one table per year (the year as it stands, so the
+        ' names are quoted), the quarter in its Quarter column, and their challans in
+        ' TDS_ComputationChallan, to which the rows are tagged by TagedChallanID. Both are read
+        ' under the column names the statements below use.
+        FY = frmAssesseeIndex.cboFY.Text
+        Dim str26QColumns As String = "Select AssesseeNo, ReturnType, PAN As DudecteePAN, DeducteeName As DudecteeName, TDSSection As SectionCode, DeductionDate As DateOfTDS, AmountPaid As AmountOfPayment, TotalTDS As TotalTaxDeducted, Rate As RateOfTDS, TagedChallanID As ChallanRowNo"
+        Dim str24QColumns As String = "Select AssesseeNo, ReturnType, PAN, EmployeeName, TDSSection As SectionCode, DeductionDate As DateOfDeduction, AmountPaid, TotalTDS As TotalTDSDeducted, TagedChallanID As ChallanNo"
+        Dim str27EQColumns As String = "Select AssesseeNo, ReturnType, PAN As PartyPAN, DeducteeName As PartyName, TDSSection As CollectionCode, DeductionDate As DateOfTCS, AmountPaid As AmountOfPayment, TotalTDS As TotalTaxCollected, Rate As RateOfTCS, TagedChallanID As ChallanRowNo"
+        Dim strChallanTable As String = "(Select AssesseeNo, ReturnType, ChallanID As SrNo, ChallanNo, ChallanNo As ChallanDDOSNo, DateOfDeposit, DateOfDeposit As DateOfChallan, BSRCode, BSRCode As BankBranchCode, BSRCode As BankBranchCodeReceiptNo From TDS_ComputationChallan)"
 
         ' Val reads only the leading number, so the label is reduced to a plain number: "12" stays
         ' "12", and a blank or non-numeric label gives "0". The value is spliced unquoted into
@@ -54,18 +59,16 @@ Partial Public Class frmETDSReport
         Query = "delete from TDS_TDSSummary"
         RunSql(Query)
         ' There are two copies of the same extraction. This one quotes table names with square
-        ' brackets. The Else part quotes the deductee table with backticks and leaves the challan
-        ' table name bare. The status-row pairs also differ. Here rows 0–1 are Form 24Q, rows 2–3
-        ' are Form 26Q, rows 4–5 are Form 27Q and rows 6–7 are Form 27EQ. In the Else part, rows
-        ' 0–1 are Form 26Q and rows 2–3 are Form 24Q. Any change to one copy has to be mirrored in
-        ' the other.
+        ' brackets, the Else part with backticks. In both, rows 0–1 are Form 24Q, rows 2–3 are
+        ' Form 26Q, rows 4–5 are Form 27Q and rows 6–7 are Form 27EQ. Any change to one copy has
+        ' to be mirrored in the other.
         If Not blnIsMySql Then
             ' Cell (2,2): Form 26Q, Q1, Original. A cell that was never ticked holds Nothing,
             ' which does not equal True, so its block is skipped.
             If sprStatus_Sheet1.Cells(2, 2).Value = True Then
-                TDSSumTable = "TDS_Form26QTDS_" & FY & "_Q1"
-                ' Only the deductee table's existence is checked. The query also reads the challan
-                ' table of the same form and quarter, so that table has to exist as well.
+                TDSSumTable = "TDS_NonSalaryTDSTransaction_" & FY
+                ' Only the deductee table's existence is checked. The query also reads
+                ' TDS_ComputationChallan, which the return forms create with their challans.
                 If CheckTableExist(TDSSumTable) = True Then
                     ' INSERT ... SELECT fills columns by position; the aliases in the select list
                     ' play no part. The ten selected values land in PAN, DeducteeName,
@@ -82,8 +85,8 @@ Partial Public Class frmETDSReport
                             " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanDDOSNo as ChallanNo," &
                             "challan.DateOfChallan,challan.BankBranchCodeReceiptNo as BankBranchCode" &
-                            " from [" & TDSSumTable & "]  as deductee" &
-                            " inner join [TDS_Form26QChallan_" & FY & "_Q1] as challan" &
+                            " from (" & str26QColumns & " From [" & TDSSumTable & "] Where Quarter='Q1') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo And deductee.AssesseeNo=" + strAssesseeNo + " And challan.AssesseeNo=" + strAssesseeNo + " And challan.SrNo=deductee.ChallanRowNo " &
                             "And deductee.ReturnType=challan.ReturnType And challan.ReturnType='Original'" &
                             " order by deductee.DudecteeName"
@@ -94,16 +97,16 @@ Partial Public Class frmETDSReport
                 End If
             End If
 
-            ' Cell (2,3): Form 26Q, Q2, Original, reading the _Q2 deductee and challan tables.
+            ' Cell (2,3): Form 26Q, Q2, Original, reading the year table's Q2 rows.
             If sprStatus_Sheet1.Cells(2, 3).Value = True Then
-                TDSSumTable = "TDS_Form26QTDS_" & FY & "_Q2"
+                TDSSumTable = "TDS_NonSalaryTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanDDOSNo as ChallanNo," &
                             "challan.DateOfChallan,challan.BankBranchCodeReceiptNo as BankBranchCode" &
-                            " from  [" & TDSSumTable & "] as deductee" &
-                            " inner join [TDS_Form26QChallan_" & FY & "_Q2] as challan" &
+                            " from (" & str26QColumns & " From [" & TDSSumTable & "] Where Quarter='Q2') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original'" &
                             " order by deductee.DudecteeName"
@@ -113,14 +116,14 @@ Partial Public Class frmETDSReport
 
             ' Cell (2,4): Form 26Q, Q3, Original.
             If sprStatus_Sheet1.Cells(2, 4).Value = True Then
-                TDSSumTable = "TDS_Form26QTDS_" & FY & "_Q3"
+                TDSSumTable = "TDS_NonSalaryTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanDDOSNo as ChallanNo," &
                             "challan.DateOfChallan,challan.BankBranchCodeReceiptNo as BankBranchCode" &
-                            " from  [" & TDSSumTable & "] as deductee" &
-                            " inner join [TDS_Form26QChallan_" & FY & "_Q3] As challan On deductee.AssesseeNo=challan.AssesseeNo And deductee.AssesseeNo=" + strAssesseeNo + " And challan.AssesseeNo=" + strAssesseeNo + " And challan.SrNo=deductee.ChallanRowNo " &
+                            " from (" & str26QColumns & " From [" & TDSSumTable & "] Where Quarter='Q3') as deductee" &
+                            " inner join " & strChallanTable & " As challan On deductee.AssesseeNo=challan.AssesseeNo And deductee.AssesseeNo=" + strAssesseeNo + " And challan.AssesseeNo=" + strAssesseeNo + " And challan.SrNo=deductee.ChallanRowNo " &
                             "And deductee.ReturnType=challan.ReturnType And challan.ReturnType='Original'" &
                             " order by deductee.DudecteeName"
                     RunSql(Query)
@@ -129,7 +132,7 @@ Partial Public Class frmETDSReport
 
             ' Cell (2,5): Form 26Q, Q4, Original.
             If sprStatus_Sheet1.Cells(2, 5).Value = True Then
-                TDSSumTable = "TDS_Form26QTDS_" & FY & "_Q4"
+                TDSSumTable = "TDS_NonSalaryTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     ' Unlike the other Form 26Q blocks in this part, this one selects nine values
                     ' with no RateOfTDS and leaves Quarter out of the column list. The positional
@@ -140,8 +143,8 @@ Partial Public Class frmETDSReport
                             " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxDeducted,challan.ChallanDDOSNo as ChallanNo," &
                             "challan.DateOfChallan,challan.BankBranchCodeReceiptNo as BankBranchCode" &
-                            " from  [" & TDSSumTable & "] As deductee" &
-                            " inner join [TDS_Form26QChallan_" & FY & "_Q4] as challan" &
+                            " from (" & str26QColumns & " From [" & TDSSumTable & "] Where Quarter='Q4') As deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original'" &
                             " order by deductee.DudecteeName"
@@ -152,14 +155,14 @@ Partial Public Class frmETDSReport
             ' Cell (3,2): Form 26Q, Q1, Revised. The query is the same as the Original one except
             ' for challan.ReturnType='Revised'.
             If sprStatus_Sheet1.Cells(3, 2).Value = True Then
-                TDSSumTable = "TDS_Form26QTDS_" & FY & "_Q1"
+                TDSSumTable = "TDS_NonSalaryTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanDDOSNo as ChallanNo," &
                             "challan.DateOfChallan,challan.BankBranchCodeReceiptNo as BankBranchCode" &
-                            " from [" & TDSSumTable & "]  as deductee" &
-                            " inner join [TDS_Form26QChallan_" & FY & "_Q1] as challan" &
+                            " from (" & str26QColumns & " From [" & TDSSumTable & "] Where Quarter='Q1') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo And deductee.AssesseeNo=" + strAssesseeNo + " And challan.AssesseeNo=" + strAssesseeNo + " And challan.SrNo=deductee.ChallanRowNo " &
                             "And deductee.ReturnType=challan.ReturnType And challan.ReturnType='Revised'" &
                             " order by deductee.DudecteeName"
@@ -169,14 +172,14 @@ Partial Public Class frmETDSReport
 
             ' Cell (3,3): Form 26Q, Q2, Revised.
             If sprStatus_Sheet1.Cells(3, 3).Value = True Then
-                TDSSumTable = "TDS_Form26QTDS_" & FY & "_Q2"
+                TDSSumTable = "TDS_NonSalaryTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanDDOSNo as ChallanNo," &
                             "challan.DateOfChallan,challan.BankBranchCodeReceiptNo as BankBranchCode" &
-                            " from  [" & TDSSumTable & "] as deductee" &
-                            " inner join [TDS_Form26QChallan_" & FY & "_Q2] as challan" &
+                            " from (" & str26QColumns & " From [" & TDSSumTable & "] Where Quarter='Q2') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised'" &
                             " order by deductee.DudecteeName"
@@ -186,14 +189,14 @@ Partial Public Class frmETDSReport
 
             ' Cell (3,4): Form 26Q, Q3, Revised.
             If sprStatus_Sheet1.Cells(3, 4).Value = True Then
-                TDSSumTable = "TDS_Form26QTDS_" & FY & "_Q3"
+                TDSSumTable = "TDS_NonSalaryTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanDDOSNo as ChallanNo," &
                             "challan.DateOfChallan,challan.BankBranchCodeReceiptNo as BankBranchCode" &
-                            " from  [" & TDSSumTable & "] as deductee" &
-                            " inner join [TDS_Form26QChallan_" & FY & "_Q3] As challan On deductee.AssesseeNo=challan.AssesseeNo And deductee.AssesseeNo=" + strAssesseeNo + " And challan.AssesseeNo=" + strAssesseeNo + " And challan.SrNo=deductee.ChallanRowNo " &
+                            " from (" & str26QColumns & " From [" & TDSSumTable & "] Where Quarter='Q3') as deductee" &
+                            " inner join " & strChallanTable & " As challan On deductee.AssesseeNo=challan.AssesseeNo And deductee.AssesseeNo=" + strAssesseeNo + " And challan.AssesseeNo=" + strAssesseeNo + " And challan.SrNo=deductee.ChallanRowNo " &
                             "And deductee.ReturnType=challan.ReturnType And challan.ReturnType='Revised'" &
                             " order by deductee.DudecteeName"
                     RunSql(Query)
@@ -202,7 +205,7 @@ Partial Public Class frmETDSReport
 
             ' Cell (3,5): Form 26Q, Q4, Revised.
             If sprStatus_Sheet1.Cells(3, 5).Value = True Then
-                TDSSumTable = "TDS_Form26QTDS_" & FY & "_Q4"
+                TDSSumTable = "TDS_NonSalaryTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     ' This has the same nine-value shape as the Q4 Original block, so revised Q4
                     ' rows also carry no rate.
@@ -210,8 +213,8 @@ Partial Public Class frmETDSReport
                             " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxDeducted,challan.ChallanDDOSNo as ChallanNo," &
                             "challan.DateOfChallan,challan.BankBranchCodeReceiptNo as BankBranchCode" &
-                            " from  [" & TDSSumTable & "] As deductee" &
-                            " inner join [TDS_Form26QChallan_" & FY & "_Q4] as challan" &
+                            " from (" & str26QColumns & " From [" & TDSSumTable & "] Where Quarter='Q4') As deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised'" &
                             " order by deductee.DudecteeName"
@@ -221,7 +224,7 @@ Partial Public Class frmETDSReport
 
             ' Cell (0,2): Form 24Q, Q1, Original. In this part, rows 0–1 belong to Form 24Q.
             If sprStatus_Sheet1.Cells(0, 2).Value = True Then
-                TDSSumTable = "TDS_Form24QTDS_" & FY & "_Q1"
+                TDSSumTable = "TDS_SalaryTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     ' There are nine values and no Quarter column, so Form 24Q rows never show a
                     ' rate. By position, ChallanNo goes to ReturnType, DateOfDeposit to FormNo and
@@ -231,8 +234,8 @@ Partial Public Class frmETDSReport
                             " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.SectionCode,deductee.DateOfDeduction as DateOfTDS," &
                             "deductee.AmountPaid as AmountOfPayment,deductee.TotalTDSDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan," &
                             "challan.BSRCode as BankBranchCode" &
-                            " from  [" & TDSSumTable & "] as deductee" &
-                            " inner join [TDS_Form24QChallan_" & FY & "_Q1] as challan" &
+                            " from (" & str24QColumns & " From [" & TDSSumTable & "] Where Quarter='Q1') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original'" &
                             " order by deductee.EmployeeName"
@@ -242,14 +245,14 @@ Partial Public Class frmETDSReport
 
             ' Cell (0,3): Form 24Q, Q2, Original.
             If sprStatus_Sheet1.Cells(0, 3).Value = True Then
-                TDSSumTable = "TDS_Form24QTDS_" & FY & "_Q2"
+                TDSSumTable = "TDS_SalaryTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,ReturnType,FormNo,BSRCode) " &
                             " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.SectionCode,deductee.DateOfDeduction as DateOfTDS," &
                             "deductee.AmountPaid as AmountOfPayment,deductee.TotalTDSDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan," &
                             "challan.BSRCode as BankBranchCode" &
-                            " from  [" & TDSSumTable & "] as deductee" &
-                            " inner join [TDS_Form24QChallan_" & FY & "_Q2] as challan" &
+                            " from (" & str24QColumns & " From [" & TDSSumTable & "] Where Quarter='Q2') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original'" &
                             " order by deductee.EmployeeName"
@@ -259,14 +262,14 @@ Partial Public Class frmETDSReport
 
             ' Cell (0,4): Form 24Q, Q3, Original.
             If sprStatus_Sheet1.Cells(0, 4).Value = True Then
-                TDSSumTable = "TDS_Form24QTDS_" & FY & "_Q3"
+                TDSSumTable = "TDS_SalaryTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,ReturnType,FormNo,BSRCode) " &
                             " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.SectionCode,deductee.DateOfDeduction as DateOfTDS," &
                             "deductee.AmountPaid as AmountOfPayment,deductee.TotalTDSDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan," &
                             "challan.BSRCode as BankBranchCode" &
-                            " from  [" & TDSSumTable & "] as deductee" &
-                            " inner join [TDS_Form24QChallan_" & FY & "_Q3] as challan" &
+                            " from (" & str24QColumns & " From [" & TDSSumTable & "] Where Quarter='Q3') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original'" &
                             " order by deductee.EmployeeName"
@@ -276,14 +279,14 @@ Partial Public Class frmETDSReport
 
             ' Cell (0,5): Form 24Q, Q4, Original.
             If sprStatus_Sheet1.Cells(0, 5).Value = True Then
-                TDSSumTable = "TDS_Form24QTDS_" & FY & "_Q4"
+                TDSSumTable = "TDS_SalaryTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,ReturnType,FormNo,BSRCode) " &
                             " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.SectionCode,deductee.DateOfDeduction as DateOfTDS," &
                             "deductee.AmountPaid as AmountOfPayment,deductee.TotalTDSDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan," &
                             "challan.BSRCode as BankBranchCode" &
-                            " from  [" & TDSSumTable & "] as deductee" &
-                            " inner join [TDS_Form24QChallan_" & FY & "_Q4] as challan" &
+                            " from (" & str24QColumns & " From [" & TDSSumTable & "] Where Quarter='Q4') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original'" &
                             " order by deductee.EmployeeName"
@@ -294,14 +297,14 @@ Partial Public Class frmETDSReport
             ' Cell (1,2): Form 24Q, Q1, Revised. Only the challan ReturnType literal differs from
             ' the Original block.
             If sprStatus_Sheet1.Cells(1, 2).Value = True Then
-                TDSSumTable = "TDS_Form24QTDS_" & FY & "_Q1"
+                TDSSumTable = "TDS_SalaryTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,ReturnType,FormNo,BSRCode) " &
                             " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.SectionCode,deductee.DateOfDeduction as DateOfTDS," &
                             "deductee.AmountPaid as AmountOfPayment,deductee.TotalTDSDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan," &
                             "challan.BSRCode as BankBranchCode" &
-                            " from  [" & TDSSumTable & "] as deductee" &
-                            " inner join [TDS_Form24QChallan_" & FY & "_Q1] as challan" &
+                            " from (" & str24QColumns & " From [" & TDSSumTable & "] Where Quarter='Q1') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised'" &
                             " order by deductee.EmployeeName"
@@ -311,14 +314,14 @@ Partial Public Class frmETDSReport
 
             ' Cell (1,3): Form 24Q, Q2, Revised.
             If sprStatus_Sheet1.Cells(1, 3).Value = True Then
-                TDSSumTable = "TDS_Form24QTDS_" & FY & "_Q2"
+                TDSSumTable = "TDS_SalaryTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,ReturnType,FormNo,BSRCode) " &
                             " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.SectionCode,deductee.DateOfDeduction as DateOfTDS," &
                             "deductee.AmountPaid as AmountOfPayment,deductee.TotalTDSDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan," &
                             "challan.BSRCode as BankBranchCode" &
-                            " from  [" & TDSSumTable & "] as deductee" &
-                            " inner join [TDS_Form24QChallan_" & FY & "_Q2] as challan" &
+                            " from (" & str24QColumns & " From [" & TDSSumTable & "] Where Quarter='Q2') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised'" &
                             " order by deductee.EmployeeName"
@@ -328,14 +331,14 @@ Partial Public Class frmETDSReport
 
             ' Cell (1,4): Form 24Q, Q3, Revised.
             If sprStatus_Sheet1.Cells(1, 4).Value = True Then
-                TDSSumTable = "TDS_Form24QTDS_" & FY & "_Q3"
+                TDSSumTable = "TDS_SalaryTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,ReturnType,FormNo,BSRCode) " &
                             " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.SectionCode,deductee.DateOfDeduction as DateOfTDS," &
                             "deductee.AmountPaid as AmountOfPayment,deductee.TotalTDSDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan," &
                             "challan.BSRCode as BankBranchCode" &
-                            " from  [" & TDSSumTable & "] as deductee" &
-                            " inner join [TDS_Form24QChallan_" & FY & "_Q3] as challan" &
+                            " from (" & str24QColumns & " From [" & TDSSumTable & "] Where Quarter='Q3') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised'" &
                             " order by deductee.EmployeeName"
@@ -345,14 +348,14 @@ Partial Public Class frmETDSReport
 
             ' Cell (1,5): Form 24Q, Q4, Revised.
             If sprStatus_Sheet1.Cells(1, 5).Value = True Then
-                TDSSumTable = "TDS_Form24QTDS_" & FY & "_Q4"
+                TDSSumTable = "TDS_SalaryTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,ReturnType,FormNo,BSRCode) " &
                             " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.SectionCode,deductee.DateOfDeduction as DateOfTDS," &
                             "deductee.AmountPaid as AmountOfPayment,deductee.TotalTDSDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan," &
                             "challan.BSRCode as BankBranchCode" &
-                            " from  [" & TDSSumTable & "] as deductee" &
-                            " inner join [TDS_Form24QChallan_" & FY & "_Q4] as challan" &
+                            " from (" & str24QColumns & " From [" & TDSSumTable & "] Where Quarter='Q4') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised'" &
                             " order by deductee.EmployeeName"
@@ -362,7 +365,7 @@ Partial Public Class frmETDSReport
 
             ' Cell (4,2): Form 27Q, Q1, Original. Rows 4–5 belong to Form 27Q.
             If sprStatus_Sheet1.Cells(4, 2).Value = True Then
-                TDSSumTable = "TDS_Form27QTDS_" & FY & "_Q1"
+                TDSSumTable = "TDS_NonResidentTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     ' This has ten values, like Form 26Q, so the rate lands in Quarter. The
                     ' challan table here provides ChallanNo and BankBranchCode directly, with no
@@ -370,8 +373,8 @@ Partial Public Class frmETDSReport
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode" &
-                            " from  [" & TDSSumTable & "] as deductee" &
-                            " inner join [TDS_Form27QChallan_" & FY & "_Q1] as challan" &
+                            " from (" & str26QColumns & " From [" & TDSSumTable & "] Where Quarter='Q1') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original'" &
                             " order by deductee.DudecteeName"
@@ -381,13 +384,13 @@ Partial Public Class frmETDSReport
 
             ' Cell (4,3): Form 27Q, Q2, Original.
             If sprStatus_Sheet1.Cells(4, 3).Value = True Then
-                TDSSumTable = "TDS_Form27QTDS_" & FY & "_Q2"
+                TDSSumTable = "TDS_NonResidentTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode" &
-                            " from  [" & TDSSumTable & "] as deductee" &
-                            " inner join [TDS_Form27QChallan_" & FY & "_Q2] as challan" &
+                            " from (" & str26QColumns & " From [" & TDSSumTable & "] Where Quarter='Q2') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original'" &
                             " order by deductee.DudecteeName"
@@ -397,13 +400,13 @@ Partial Public Class frmETDSReport
 
             ' Cell (4,4): Form 27Q, Q3, Original.
             If sprStatus_Sheet1.Cells(4, 4).Value = True Then
-                TDSSumTable = "TDS_Form27QTDS_" & FY & "_Q3"
+                TDSSumTable = "TDS_NonResidentTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode" &
-                            " from  [" & TDSSumTable & "] as deductee" &
-                            " inner join [TDS_Form27QChallan_" & FY & "_Q3] as challan" &
+                            " from (" & str26QColumns & " From [" & TDSSumTable & "] Where Quarter='Q3') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original'" &
                             " order by deductee.DudecteeName"
@@ -413,13 +416,13 @@ Partial Public Class frmETDSReport
 
             ' Cell (4,5): Form 27Q, Q4, Original.
             If sprStatus_Sheet1.Cells(4, 5).Value = True Then
-                TDSSumTable = "TDS_Form27QTDS_" & FY & "_Q4"
+                TDSSumTable = "TDS_NonResidentTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode" &
-                            " from   [" & TDSSumTable & "] as deductee" &
-                            " inner join [TDS_Form27QChallan_" & FY & "_Q4] as challan" &
+                            " from (" & str26QColumns & " From [" & TDSSumTable & "] Where Quarter='Q4') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + "and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original'" &
                             " order by deductee.DudecteeName"
@@ -429,13 +432,13 @@ Partial Public Class frmETDSReport
 
             ' Cell (5,2): Form 27Q, Q1, Revised.
             If sprStatus_Sheet1.Cells(5, 2).Value = True Then
-                TDSSumTable = "TDS_Form27QTDS_" & FY & "_Q1"
+                TDSSumTable = "TDS_NonResidentTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode" &
-                            " from  [" & TDSSumTable & "] as deductee" &
-                            " inner join [TDS_Form27QChallan_" & FY & "_Q1] as challan" &
+                            " from (" & str26QColumns & " From [" & TDSSumTable & "] Where Quarter='Q1') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised'" &
                             " order by deductee.DudecteeName"
@@ -445,13 +448,13 @@ Partial Public Class frmETDSReport
 
             ' Cell (5,3): Form 27Q, Q2, Revised.
             If sprStatus_Sheet1.Cells(5, 3).Value = True Then
-                TDSSumTable = "TDS_Form27QTDS_" & FY & "_Q2"
+                TDSSumTable = "TDS_NonResidentTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode" &
-                            " from  [" & TDSSumTable & "] as deductee" &
-                            " inner join [TDS_Form27QChallan_" & FY & "_Q2] as challan" &
+                            " from (" & str26QColumns & " From [" & TDSSumTable & "] Where Quarter='Q2') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised'" &
                             " order by deductee.DudecteeName"
@@ -461,13 +464,13 @@ Partial Public Class frmETDSReport
 
             ' Cell (5,4): Form 27Q, Q3, Revised.
             If sprStatus_Sheet1.Cells(5, 4).Value = True Then
-                TDSSumTable = "TDS_Form27QTDS_" & FY & "_Q3"
+                TDSSumTable = "TDS_NonResidentTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode" &
-                            " from  [" & TDSSumTable & "] as deductee" &
-                            " inner join [TDS_Form27QChallan_" & FY & "_Q3] as challan" &
+                            " from (" & str26QColumns & " From [" & TDSSumTable & "] Where Quarter='Q3') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised'" &
                             " order by deductee.DudecteeName"
@@ -477,13 +480,13 @@ Partial Public Class frmETDSReport
 
             ' Cell (5,5): Form 27Q, Q4, Revised.
             If sprStatus_Sheet1.Cells(5, 5).Value = True Then
-                TDSSumTable = "TDS_Form27QTDS_" & FY & "_Q4"
+                TDSSumTable = "TDS_NonResidentTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode" &
-                            " from   [" & TDSSumTable & "] as deductee" &
-                            " inner join [TDS_Form27QChallan_" & FY & "_Q4] as challan" &
+                            " from (" & str26QColumns & " From [" & TDSSumTable & "] Where Quarter='Q4') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + "and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised'" &
                             " order by deductee.DudecteeName"
@@ -491,11 +494,10 @@ Partial Public Class frmETDSReport
                 End If
             End If
 
-            ' Cell (6,2): Form 27EQ, Q1, Original. Rows 6–7 belong to Form 27EQ. In this part the
-            ' deductee table is looked up as TDS_Form27EQTCS_<FY>_Qn. The other part looks up
-            ' TDS_Form27EQTDS_<FY>_Qn.
+            ' Cell (6,2): Form 27EQ, Q1, Original. Rows 6–7 belong to Form 27EQ, whose collections
+            ' the TCS year table holds.
             If sprStatus_Sheet1.Cells(6, 2).Value = True Then
-                TDSSumTable = "TDS_Form27EQTCS_" & FY & "_Q1"
+                TDSSumTable = "TDS_NonSalaryTCSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     ' The collection fields are aliased into TDS columns. CollectionCode goes to
                     ' SectionCode, DateOfTCS to PaymentDate, TotalTaxCollected to
@@ -505,8 +507,8 @@ Partial Public Class frmETDSReport
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.PartyPAN as PAN,deductee.PartyName as deducteeName,deductee.CollectionCode as SectionCode,deductee.DateOfTCS as DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxCollected as TotalTaxDeducted,deductee.RateOfTCS as RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode" &
-                            " from  [" & TDSSumTable & "] as deductee" &
-                            " inner join [TDS_Form27EQChallan_" & FY & "_Q1] as challan" &
+                            " from (" & str27EQColumns & " From [" & TDSSumTable & "] Where Quarter='Q1') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original'" &
                             " order by deductee.PartyName"
@@ -516,13 +518,13 @@ Partial Public Class frmETDSReport
 
             ' Cell (6,3): Form 27EQ, Q2, Original.
             If sprStatus_Sheet1.Cells(6, 3).Value = True Then
-                TDSSumTable = "TDS_Form27EQTCS_" & FY & "_Q2"
+                TDSSumTable = "TDS_NonSalaryTCSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.PartyPAN as PAN,deductee.PartyName as deducteeName,deductee.CollectionCode as SectionCode,deductee.DateOfTCS as DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxCollected as TotalTaxDeducted,deductee.RateOfTCS as RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode" &
-                            " from   [" & TDSSumTable & "] as deductee" &
-                            " inner join [TDS_Form27EQChallan_" & FY & "_Q2] as challan" &
+                            " from (" & str27EQColumns & " From [" & TDSSumTable & "] Where Quarter='Q2') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original'" &
                             " order by deductee.PartyName"
@@ -532,13 +534,13 @@ Partial Public Class frmETDSReport
 
             ' Cell (6,4): Form 27EQ, Q3, Original.
             If sprStatus_Sheet1.Cells(6, 4).Value = True Then
-                TDSSumTable = "TDS_Form27EQTCS_" & FY & "_Q3"
+                TDSSumTable = "TDS_NonSalaryTCSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.PartyPAN as PAN,deductee.PartyName as deducteeName,deductee.CollectionCode as SectionCode,deductee.DateOfTCS as DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxCollected as TotalTaxDeducted,deductee.RateOfTCS as RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode" &
-                            " from   [" & TDSSumTable & "] as deductee" &
-                            " inner join [TDS_Form27EQChallan_" & FY & "_Q3] as challan" &
+                            " from (" & str27EQColumns & " From [" & TDSSumTable & "] Where Quarter='Q3') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original'" &
                             " order by deductee.PartyName"
@@ -548,13 +550,13 @@ Partial Public Class frmETDSReport
 
             ' Cell (6,5): Form 27EQ, Q4, Original.
             If sprStatus_Sheet1.Cells(6, 5).Value = True Then
-                TDSSumTable = "TDS_Form27EQTCS_" & FY & "_Q4"
+                TDSSumTable = "TDS_NonSalaryTCSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.PartyPAN as PAN,deductee.PartyName as deducteeName,deductee.CollectionCode as SectionCode,deductee.DateOfTCS as DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxCollected as TotalTaxDeducted,deductee.RateOfTCS as RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode" &
-                            " from  [" & TDSSumTable & "] as deductee" &
-                            " inner join [TDS_Form27EQChallan_" & FY & "_Q4] as challan" &
+                            " from (" & str27EQColumns & " From [" & TDSSumTable & "] Where Quarter='Q4') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original'" &
                             " order by deductee.PartyName"
@@ -564,13 +566,13 @@ Partial Public Class frmETDSReport
 
             ' Cell (7,2): Form 27EQ, Q1, Revised.
             If sprStatus_Sheet1.Cells(7, 2).Value = True Then
-                TDSSumTable = "TDS_Form27EQTCS_" & FY & "_Q1"
+                TDSSumTable = "TDS_NonSalaryTCSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.PartyPAN as PAN,deductee.PartyName as deducteeName,deductee.CollectionCode as SectionCode,deductee.DateOfTCS as DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxCollected as TotalTaxDeducted,deductee.RateOfTCS as RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode" &
-                            " from  [" & TDSSumTable & "] as deductee" &
-                            " inner join [TDS_Form27EQChallan_" & FY & "_Q1] as challan" &
+                            " from (" & str27EQColumns & " From [" & TDSSumTable & "] Where Quarter='Q1') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised'" &
                             " order by deductee.PartyName"
@@ -580,13 +582,13 @@ Partial Public Class frmETDSReport
 
             ' Cell (7,3): Form 27EQ, Q2, Revised.
             If sprStatus_Sheet1.Cells(7, 3).Value = True Then
-                TDSSumTable = "TDS_Form27EQTCS_" & FY & "_Q2"
+                TDSSumTable = "TDS_NonSalaryTCSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.PartyPAN as PAN,deductee.PartyName as deducteeName,deductee.CollectionCode as SectionCode,deductee.DateOfTCS as DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxCollected as TotalTaxDeducted,deductee.RateOfTCS as RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode" &
-                            " from   [" & TDSSumTable & "] as deductee" &
-                            " inner join [TDS_Form27EQChallan_" & FY & "_Q2] as challan" &
+                            " from (" & str27EQColumns & " From [" & TDSSumTable & "] Where Quarter='Q2') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised'" &
                             " order by deductee.PartyName"
@@ -596,13 +598,13 @@ Partial Public Class frmETDSReport
 
             ' Cell (7,4): Form 27EQ, Q3, Revised.
             If sprStatus_Sheet1.Cells(7, 4).Value = True Then
-                TDSSumTable = "TDS_Form27EQTCS_" & FY & "_Q3"
+                TDSSumTable = "TDS_NonSalaryTCSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.PartyPAN as PAN,deductee.PartyName as deducteeName,deductee.CollectionCode as SectionCode,deductee.DateOfTCS as DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxCollected as TotalTaxDeducted,deductee.RateOfTCS as RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode" &
-                            " from   [" & TDSSumTable & "] as deductee" &
-                            " inner join [TDS_Form27EQChallan_" & FY & "_Q3] as challan" &
+                            " from (" & str27EQColumns & " From [" & TDSSumTable & "] Where Quarter='Q3') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised'" &
                             " order by deductee.PartyName"
@@ -612,13 +614,13 @@ Partial Public Class frmETDSReport
 
             ' Cell (7,5): Form 27EQ, Q4, Revised.
             If sprStatus_Sheet1.Cells(7, 5).Value = True Then
-                TDSSumTable = "TDS_Form27EQTCS_" & FY & "_Q4"
+                TDSSumTable = "TDS_NonSalaryTCSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.PartyPAN as PAN,deductee.PartyName as deducteeName,deductee.CollectionCode as SectionCode,deductee.DateOfTCS as DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxCollected as TotalTaxDeducted,deductee.RateOfTCS as RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode" &
-                            " from  [" & TDSSumTable & "] as deductee" &
-                            " inner join [TDS_Form27EQChallan_" & FY & "_Q4] as challan" &
+                            " from (" & str27EQColumns & " From [" & TDSSumTable & "] Where Quarter='Q4') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised'" &
                             " order by deductee.PartyName"
@@ -627,21 +629,18 @@ Partial Public Class frmETDSReport
             End If
 
         Else
-            ' Cell (0,2): Form 26Q, Q1, Original. In this part, rows 0–1 belong to Form 26Q and
-            ' rows 2–3 to Form 24Q; rows 4–7 keep the same forms as above.
-            If sprStatus_Sheet1.Cells(0, 2).Value = True Then
-                TDSSumTable = "TDS_Form26QTDS_" & FY & "_Q1"
+            ' Cell (2,2): Form 26Q, Q1, Original. Rows 0–7 belong to the same forms as above.
+            If sprStatus_Sheet1.Cells(2, 2).Value = True Then
+                TDSSumTable = "TDS_NonSalaryTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
-                    ' Backticks quote only the deductee table. The challan table name is written
-                    ' bare, which parses only while the name consists of letters, digits and
-                    ' underscores. The positional column mapping is the same as in the bracketed
-                    ' queries.
+                    ' Backticks quote the year table. The positional column mapping is the same as
+                    ' in the bracketed queries.
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanDDOSNo as ChallanNo," &
                             "challan.DateOfChallan,challan.BankBranchCodeReceiptNo as BankBranchCode" &
-                            " from `" & TDSSumTable & "` as deductee" &
-                            " inner join TDS_Form26QChallan_" & FY & "_Q1 as challan" &
+                            " from (" & str26QColumns & " From `" & TDSSumTable & "` Where Quarter='Q1') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original'" &
                             " order by deductee.DudecteeName"
@@ -649,16 +648,16 @@ Partial Public Class frmETDSReport
                 End If
             End If
 
-            ' Cell (0,3): Form 26Q, Q2, Original.
-            If sprStatus_Sheet1.Cells(0, 3).Value = True Then
-                TDSSumTable = "TDS_Form26QTDS_" & FY & "_Q2"
+            ' Cell (2,3): Form 26Q, Q2, Original.
+            If sprStatus_Sheet1.Cells(2, 3).Value = True Then
+                TDSSumTable = "TDS_NonSalaryTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanDDOSNo as ChallanNo," &
                             "challan.DateOfChallan,challan.BankBranchCodeReceiptNo as BankBranchCode" &
-                            " from `" & TDSSumTable & "` as deductee" &
-                            " inner join TDS_Form26QChallan_" & FY & "_Q2 as challan" &
+                            " from (" & str26QColumns & " From `" & TDSSumTable & "` Where Quarter='Q2') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original'" &
                             " order by deductee.DudecteeName"
@@ -666,16 +665,16 @@ Partial Public Class frmETDSReport
                 End If
             End If
 
-            ' Cell (0,4): Form 26Q, Q3, Original.
-            If sprStatus_Sheet1.Cells(0, 4).Value = True Then
-                TDSSumTable = "TDS_Form26QTDS_" & FY & "_Q3"
+            ' Cell (2,4): Form 26Q, Q3, Original.
+            If sprStatus_Sheet1.Cells(2, 4).Value = True Then
+                TDSSumTable = "TDS_NonSalaryTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanDDOSNo as ChallanNo," &
                             "challan.DateOfChallan,challan.BankBranchCodeReceiptNo as BankBranchCode" &
-                            " from `" & TDSSumTable & "` as deductee" &
-                            " inner join TDS_Form26QChallan_" & FY & "_Q3 as challan" &
+                            " from (" & str26QColumns & " From `" & TDSSumTable & "` Where Quarter='Q3') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original'" &
                             " order by deductee.DudecteeName"
@@ -683,9 +682,9 @@ Partial Public Class frmETDSReport
                 End If
             End If
 
-            ' Cell (0,5): Form 26Q, Q4, Original.
-            If sprStatus_Sheet1.Cells(0, 5).Value = True Then
-                TDSSumTable = "TDS_Form26QTDS_" & FY & "_Q4"
+            ' Cell (2,5): Form 26Q, Q4, Original.
+            If sprStatus_Sheet1.Cells(2, 5).Value = True Then
+                TDSSumTable = "TDS_NonSalaryTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     ' Unlike the bracketed Q4 block, this one keeps RateOfTDS and the Quarter
                     ' column, so these rows do show a rate.
@@ -693,8 +692,8 @@ Partial Public Class frmETDSReport
                             " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanDDOSNo as ChallanNo," &
                             "challan.DateOfChallan,challan.BankBranchCodeReceiptNo as BankBranchCode" &
-                            " from `" & TDSSumTable & "` as deductee" &
-                            " inner join TDS_Form26QChallan_" & FY & "_Q4 as challan" &
+                            " from (" & str26QColumns & " From `" & TDSSumTable & "` Where Quarter='Q4') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original'" &
                             " order by deductee.DudecteeName"
@@ -702,170 +701,153 @@ Partial Public Class frmETDSReport
                 End If
             End If
 
-            ' Cell (1,2): Form 26Q, Q1, Revised.
-            If sprStatus_Sheet1.Cells(1, 2).Value = True Then
-                TDSSumTable = "TDS_Form26QTDS_" & FY & "_Q1"
-                If CheckTableExist(TDSSumTable) = True Then
-                    Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
-                            " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS," &
-                            "deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanDDOSNo as ChallanNo," &
-                            "challan.DateOfChallan,challan.BankBranchCodeReceiptNo as BankBranchCode" &
-                            " from `" & TDSSumTable & "` as deductee" &
-                            " inner join TDS_Form26QChallan_" & FY & "_Q1 as challan" &
-                            " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
-                            "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised'" &
-                            " order by deductee.DudecteeName"
-                    RunSql(Query)
-                End If
-            End If
-
-            ' Cell (1,3): Form 26Q, Q2, Revised.
-            If sprStatus_Sheet1.Cells(1, 3).Value = True Then
-                TDSSumTable = "TDS_Form26QTDS_" & FY & "_Q2"
-                If CheckTableExist(TDSSumTable) = True Then
-                    Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
-                            " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS," &
-                            "deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanDDOSNo as ChallanNo," &
-                            "challan.DateOfChallan,challan.BankBranchCodeReceiptNo as BankBranchCode" &
-                            " from `" & TDSSumTable & "` as deductee" &
-                            " inner join TDS_Form26QChallan_" & FY & "_Q2 as challan" &
-                            " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
-                            "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised'" &
-                            " order by deductee.DudecteeName"
-                    RunSql(Query)
-                End If
-            End If
-
-            ' Cell (1,4): Form 26Q, Q3, Revised.
-            If sprStatus_Sheet1.Cells(1, 4).Value = True Then
-                TDSSumTable = "TDS_Form26QTDS_" & FY & "_Q3"
-                If CheckTableExist(TDSSumTable) = True Then
-                    Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
-                            " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS," &
-                            "deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanDDOSNo as ChallanNo," &
-                            "challan.DateOfChallan,challan.BankBranchCodeReceiptNo as BankBranchCode" &
-                            " from `" & TDSSumTable & "` as deductee" &
-                            " inner join TDS_Form26QChallan_" & FY & "_Q3 as challan" &
-                            " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
-                            "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised'" &
-                            " order by deductee.DudecteeName"
-                    RunSql(Query)
-                End If
-            End If
-
-            ' Cell (1,5): Form 26Q, Q4, Revised.
-            If sprStatus_Sheet1.Cells(1, 5).Value = True Then
-                TDSSumTable = "TDS_Form26QTDS_" & FY & "_Q4"
-                If CheckTableExist(TDSSumTable) = True Then
-                    Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
-                            " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS," &
-                            "deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanDDOSNo as ChallanNo," &
-                            "challan.DateOfChallan,challan.BankBranchCodeReceiptNo as BankBranchCode" &
-                            " from `" & TDSSumTable & "` as deductee" &
-                            " inner join TDS_Form26QChallan_" & FY & "_Q4 as challan" &
-                            " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
-                            "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised'" &
-                            " order by deductee.DudecteeName"
-                    RunSql(Query)
-                End If
-            End If
-
-            ' Cell (2,2): Form 24Q, Q1, Original. This has nine values, so Quarter stays empty and
-            ' no rate shows.
-            If sprStatus_Sheet1.Cells(2, 2).Value = True Then
-                TDSSumTable = "TDS_Form24QTDS_" & FY & "_Q1"
-                If CheckTableExist(TDSSumTable) = True Then
-                    Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,ReturnType,FormNo,BSRCode) " &
-                            " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.SectionCode,deductee.DateOfDeduction as DateOfTDS," &
-                            "deductee.AmountPaid as AmountOfPayment,deductee.TotalTDSDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan," &
-                            "challan.BSRCode as BankBranchCode" &
-                            " from `" & TDSSumTable & "` as deductee" &
-                            " inner join TDS_Form24QChallan_" & FY & "_Q1 as challan" &
-                            " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanNo " &
-                            "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original'" &
-                            " order by deductee.EmployeeName"
-                    RunSql(Query)
-                End If
-            End If
-
-            ' Cell (2,3): Form 24Q, Q2, Original.
-            If sprStatus_Sheet1.Cells(2, 3).Value = True Then
-                TDSSumTable = "TDS_Form24QTDS_" & FY & "_Q2"
-                If CheckTableExist(TDSSumTable) = True Then
-                    Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,ReturnType,FormNo,BSRCode) " &
-                            " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.SectionCode,deductee.DateOfDeduction as DateOfTDS," &
-                            "deductee.AmountPaid as AmountOfPayment,deductee.TotalTDSDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan," &
-                            "challan.BSRCode as BankBranchCode" &
-                            " from `" & TDSSumTable & "` as deductee" &
-                            " inner join TDS_Form24QChallan_" & FY & "_Q2 as challan" &
-                            " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanNo " &
-                            "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original'" &
-                            " order by deductee.EmployeeName"
-                    RunSql(Query)
-                End If
-            End If
-
-            ' Cell (2,4): Form 24Q, Q3, Original.
-            If sprStatus_Sheet1.Cells(2, 4).Value = True Then
-                TDSSumTable = "TDS_Form24QTDS_" & FY & "_Q3"
-                If CheckTableExist(TDSSumTable) = True Then
-                    Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,ReturnType,FormNo,BSRCode) " &
-                            " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.SectionCode,deductee.DateOfDeduction as DateOfTDS," &
-                            "deductee.AmountPaid as AmountOfPayment,deductee.TotalTDSDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan," &
-                            "challan.BSRCode as BankBranchCode" &
-                            " from `" & TDSSumTable & "` as deductee" &
-                            " inner join TDS_Form24QChallan_" & FY & "_Q3 as challan" &
-                            " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + "and challan.SrNo=deductee.ChallanNo " &
-                            "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original'" &
-                            " order by deductee.EmployeeName"
-                    RunSql(Query)
-                End If
-            End If
-
-            ' Cell (2,5): Form 24Q, Q4, Original.
-            If sprStatus_Sheet1.Cells(2, 5).Value = True Then
-                TDSSumTable = "TDS_Form24QTDS_" & FY & "_Q4"
-                If CheckTableExist(TDSSumTable) = True Then
-                    Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,ReturnType,FormNo,BSRCode) " &
-                            " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.SectionCode,deductee.DateOfDeduction as DateOfTDS," &
-                            "deductee.AmountPaid as AmountOfPayment,deductee.TotalTDSDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan," &
-                            "challan.BSRCode as BankBranchCode" &
-                            " from `" & TDSSumTable & "` as deductee" &
-                            " inner join TDS_Form24QChallan_" & FY & "_Q4 as challan" &
-                            " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanNo " &
-                            "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original'" &
-                            " order by deductee.EmployeeName"
-                    RunSql(Query)
-                End If
-            End If
-
-            ' Cell (3,2): Form 24Q, Q1, Revised.
+            ' Cell (3,2): Form 26Q, Q1, Revised.
             If sprStatus_Sheet1.Cells(3, 2).Value = True Then
-                TDSSumTable = "TDS_Form24QTDS_" & FY & "_Q1"
+                TDSSumTable = "TDS_NonSalaryTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
-                    Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,ReturnType,FormNo,BSRCode) " &
-                            " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.SectionCode,deductee.DateOfDeduction as DateOfTDS," &
-                            "deductee.AmountPaid as AmountOfPayment,deductee.TotalTDSDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan," &
-                            "challan.BSRCode as BankBranchCode" &
-                            " from `" & TDSSumTable & "` as deductee" &
-                            " inner join TDS_Form24QChallan_" & FY & "_Q1 as challan" &
-                            " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanNo " &
+                    Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
+                            " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS," &
+                            "deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanDDOSNo as ChallanNo," &
+                            "challan.DateOfChallan,challan.BankBranchCodeReceiptNo as BankBranchCode" &
+                            " from (" & str26QColumns & " From `" & TDSSumTable & "` Where Quarter='Q1') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
+                            " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised'" &
-                            " order by deductee.EmployeeName"
+                            " order by deductee.DudecteeName"
                     RunSql(Query)
                 End If
             End If
 
-            ' Cell (3,3): Form 24Q, Q2, Revised.
+            ' Cell (3,3): Form 26Q, Q2, Revised.
             If sprStatus_Sheet1.Cells(3, 3).Value = True Then
-                TDSSumTable = "TDS_Form24QTDS_" & FY & "_Q2"
+                TDSSumTable = "TDS_NonSalaryTDSTransaction_" & FY
+                If CheckTableExist(TDSSumTable) = True Then
+                    Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
+                            " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS," &
+                            "deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanDDOSNo as ChallanNo," &
+                            "challan.DateOfChallan,challan.BankBranchCodeReceiptNo as BankBranchCode" &
+                            " from (" & str26QColumns & " From `" & TDSSumTable & "` Where Quarter='Q2') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
+                            " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
+                            "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised'" &
+                            " order by deductee.DudecteeName"
+                    RunSql(Query)
+                End If
+            End If
+
+            ' Cell (3,4): Form 26Q, Q3, Revised.
+            If sprStatus_Sheet1.Cells(3, 4).Value = True Then
+                TDSSumTable = "TDS_NonSalaryTDSTransaction_" & FY
+                If CheckTableExist(TDSSumTable) = True Then
+                    Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
+                            " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS," &
+                            "deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanDDOSNo as ChallanNo," &
+                            "challan.DateOfChallan,challan.BankBranchCodeReceiptNo as BankBranchCode" &
+                            " from (" & str26QColumns & " From `" & TDSSumTable & "` Where Quarter='Q3') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
+                            " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
+                            "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised'" &
+                            " order by deductee.DudecteeName"
+                    RunSql(Query)
+                End If
+            End If
+
+            ' Cell (3,5): Form 26Q, Q4, Revised.
+            If sprStatus_Sheet1.Cells(3, 5).Value = True Then
+                TDSSumTable = "TDS_NonSalaryTDSTransaction_" & FY
+                If CheckTableExist(TDSSumTable) = True Then
+                    Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
+                            " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS," &
+                            "deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanDDOSNo as ChallanNo," &
+                            "challan.DateOfChallan,challan.BankBranchCodeReceiptNo as BankBranchCode" &
+                            " from (" & str26QColumns & " From `" & TDSSumTable & "` Where Quarter='Q4') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
+                            " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
+                            "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised'" &
+                            " order by deductee.DudecteeName"
+                    RunSql(Query)
+                End If
+            End If
+
+            ' Cell (0,2): Form 24Q, Q1, Original. This has nine values, so Quarter stays empty and
+            ' no rate shows.
+            If sprStatus_Sheet1.Cells(0, 2).Value = True Then
+                TDSSumTable = "TDS_SalaryTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,ReturnType,FormNo,BSRCode) " &
                             " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.SectionCode,deductee.DateOfDeduction as DateOfTDS," &
                             "deductee.AmountPaid as AmountOfPayment,deductee.TotalTDSDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan," &
                             "challan.BSRCode as BankBranchCode" &
-                            " from `" & TDSSumTable & "` as deductee" &
-                            " inner join TDS_Form24QChallan_" & FY & "_Q2 as challan" &
+                            " from (" & str24QColumns & " From `" & TDSSumTable & "` Where Quarter='Q1') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
+                            " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanNo " &
+                            "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original'" &
+                            " order by deductee.EmployeeName"
+                    RunSql(Query)
+                End If
+            End If
+
+            ' Cell (0,3): Form 24Q, Q2, Original.
+            If sprStatus_Sheet1.Cells(0, 3).Value = True Then
+                TDSSumTable = "TDS_SalaryTDSTransaction_" & FY
+                If CheckTableExist(TDSSumTable) = True Then
+                    Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,ReturnType,FormNo,BSRCode) " &
+                            " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.SectionCode,deductee.DateOfDeduction as DateOfTDS," &
+                            "deductee.AmountPaid as AmountOfPayment,deductee.TotalTDSDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan," &
+                            "challan.BSRCode as BankBranchCode" &
+                            " from (" & str24QColumns & " From `" & TDSSumTable & "` Where Quarter='Q2') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
+                            " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanNo " &
+                            "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original'" &
+                            " order by deductee.EmployeeName"
+                    RunSql(Query)
+                End If
+            End If
+
+            ' Cell (0,4): Form 24Q, Q3, Original.
+            If sprStatus_Sheet1.Cells(0, 4).Value = True Then
+                TDSSumTable = "TDS_SalaryTDSTransaction_" & FY
+                If CheckTableExist(TDSSumTable) = True Then
+                    Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,ReturnType,FormNo,BSRCode) " &
+                            " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.SectionCode,deductee.DateOfDeduction as DateOfTDS," &
+                            "deductee.AmountPaid as AmountOfPayment,deductee.TotalTDSDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan," &
+                            "challan.BSRCode as BankBranchCode" &
+                            " from (" & str24QColumns & " From `" & TDSSumTable & "` Where Quarter='Q3') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
+                            " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanNo " &
+                            "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original'" &
+                            " order by deductee.EmployeeName"
+                    RunSql(Query)
+                End If
+            End If
+
+            ' Cell (0,5): Form 24Q, Q4, Original.
+            If sprStatus_Sheet1.Cells(0, 5).Value = True Then
+                TDSSumTable = "TDS_SalaryTDSTransaction_" & FY
+                If CheckTableExist(TDSSumTable) = True Then
+                    Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,ReturnType,FormNo,BSRCode) " &
+                            " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.SectionCode,deductee.DateOfDeduction as DateOfTDS," &
+                            "deductee.AmountPaid as AmountOfPayment,deductee.TotalTDSDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan," &
+                            "challan.BSRCode as BankBranchCode" &
+                            " from (" & str24QColumns & " From `" & TDSSumTable & "` Where Quarter='Q4') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
+                            " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanNo " &
+                            "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original'" &
+                            " order by deductee.EmployeeName"
+                    RunSql(Query)
+                End If
+            End If
+
+            ' Cell (1,2): Form 24Q, Q1, Revised.
+            If sprStatus_Sheet1.Cells(1, 2).Value = True Then
+                TDSSumTable = "TDS_SalaryTDSTransaction_" & FY
+                If CheckTableExist(TDSSumTable) = True Then
+                    Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,ReturnType,FormNo,BSRCode) " &
+                            " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.SectionCode,deductee.DateOfDeduction as DateOfTDS," &
+                            "deductee.AmountPaid as AmountOfPayment,deductee.TotalTDSDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan," &
+                            "challan.BSRCode as BankBranchCode" &
+                            " from (" & str24QColumns & " From `" & TDSSumTable & "` Where Quarter='Q1') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised'" &
                             " order by deductee.EmployeeName"
@@ -873,33 +855,50 @@ Partial Public Class frmETDSReport
                 End If
             End If
 
-            ' Cell (3,4): Form 24Q, Q3, Revised.
-            If sprStatus_Sheet1.Cells(3, 4).Value = True Then
-                TDSSumTable = "TDS_Form24QTDS_" & FY & "_Q3"
+            ' Cell (1,3): Form 24Q, Q2, Revised.
+            If sprStatus_Sheet1.Cells(1, 3).Value = True Then
+                TDSSumTable = "TDS_SalaryTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,ReturnType,FormNo,BSRCode) " &
                             " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.SectionCode,deductee.DateOfDeduction as DateOfTDS," &
                             "deductee.AmountPaid as AmountOfPayment,deductee.TotalTDSDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan," &
                             "challan.BSRCode as BankBranchCode" &
-                            " from `" & TDSSumTable & "` as deductee" &
-                            " inner join TDS_Form24QChallan_" & FY & "_Q3 as challan" &
-                            " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + "and challan.SrNo=deductee.ChallanNo " &
+                            " from (" & str24QColumns & " From `" & TDSSumTable & "` Where Quarter='Q2') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
+                            " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised'" &
                             " order by deductee.EmployeeName"
                     RunSql(Query)
                 End If
             End If
 
-            ' Cell (3,5): Form 24Q, Q4, Revised.
-            If sprStatus_Sheet1.Cells(3, 5).Value = True Then
-                TDSSumTable = "TDS_Form24QTDS_" & FY & "_Q4"
+            ' Cell (1,4): Form 24Q, Q3, Revised.
+            If sprStatus_Sheet1.Cells(1, 4).Value = True Then
+                TDSSumTable = "TDS_SalaryTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,ReturnType,FormNo,BSRCode) " &
                             " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.SectionCode,deductee.DateOfDeduction as DateOfTDS," &
                             "deductee.AmountPaid as AmountOfPayment,deductee.TotalTDSDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan," &
                             "challan.BSRCode as BankBranchCode" &
-                            " from `" & TDSSumTable & "` as deductee" &
-                            " inner join TDS_Form24QChallan_" & FY & "_Q4 as challan" &
+                            " from (" & str24QColumns & " From `" & TDSSumTable & "` Where Quarter='Q3') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
+                            " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanNo " &
+                            "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised'" &
+                            " order by deductee.EmployeeName"
+                    RunSql(Query)
+                End If
+            End If
+
+            ' Cell (1,5): Form 24Q, Q4, Revised.
+            If sprStatus_Sheet1.Cells(1, 5).Value = True Then
+                TDSSumTable = "TDS_SalaryTDSTransaction_" & FY
+                If CheckTableExist(TDSSumTable) = True Then
+                    Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,ReturnType,FormNo,BSRCode) " &
+                            " select deductee.PAN ,deductee.EmployeeName as deducteeName,deductee.SectionCode,deductee.DateOfDeduction as DateOfTDS," &
+                            "deductee.AmountPaid as AmountOfPayment,deductee.TotalTDSDeducted as TotalTaxDeducted,challan.ChallanNo,challan.DateOfDeposit as DateOfChallan," &
+                            "challan.BSRCode as BankBranchCode" &
+                            " from (" & str24QColumns & " From `" & TDSSumTable & "` Where Quarter='Q4') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised'" &
                             " order by deductee.EmployeeName"
@@ -909,13 +908,13 @@ Partial Public Class frmETDSReport
 
             ' Cell (4,2): Form 27Q, Q1, Original.
             If sprStatus_Sheet1.Cells(4, 2).Value = True Then
-                TDSSumTable = "TDS_Form27QTDS_" & FY & "_Q1"
+                TDSSumTable = "TDS_NonResidentTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode" &
-                            " from `" & TDSSumTable & "` as deductee" &
-                            " inner join TDS_Form27QChallan_" & FY & "_Q1 as challan" &
+                            " from (" & str26QColumns & " From `" & TDSSumTable & "` Where Quarter='Q1') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original'" &
                             " order by deductee.DudecteeName"
@@ -925,13 +924,13 @@ Partial Public Class frmETDSReport
 
             ' Cell (4,3): Form 27Q, Q2, Original.
             If sprStatus_Sheet1.Cells(4, 3).Value = True Then
-                TDSSumTable = "TDS_Form27QTDS_" & FY & "_Q2"
+                TDSSumTable = "TDS_NonResidentTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode" &
-                            " from `" & TDSSumTable & "` as deductee" &
-                            " inner join TDS_Form27QChallan_" & FY & "_Q2 as challan" &
+                            " from (" & str26QColumns & " From `" & TDSSumTable & "` Where Quarter='Q2') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original'" &
                             " order by deductee.DudecteeName"
@@ -941,13 +940,13 @@ Partial Public Class frmETDSReport
 
             ' Cell (4,4): Form 27Q, Q3, Original.
             If sprStatus_Sheet1.Cells(4, 4).Value = True Then
-                TDSSumTable = "TDS_Form27QTDS_" & FY & "_Q3"
+                TDSSumTable = "TDS_NonResidentTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode" &
-                            " from `" & TDSSumTable & "` as deductee" &
-                            " inner join TDS_Form27QChallan_" & FY & "_Q3 as challan" &
+                            " from (" & str26QColumns & " From `" & TDSSumTable & "` Where Quarter='Q3') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original'" &
                             " order by deductee.DudecteeName"
@@ -957,13 +956,13 @@ Partial Public Class frmETDSReport
 
             ' Cell (4,5): Form 27Q, Q4, Original.
             If sprStatus_Sheet1.Cells(4, 5).Value = True Then
-                TDSSumTable = "TDS_Form27QTDS_" & FY & "_Q4"
+                TDSSumTable = "TDS_NonResidentTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode" &
-                            " from `" & TDSSumTable & "` as deductee" &
-                            " inner join TDS_Form27QChallan_" & FY & "_Q4 as challan" &
+                            " from (" & str26QColumns & " From `" & TDSSumTable & "` Where Quarter='Q4') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original'" &
                             " order by deductee.DudecteeName"
@@ -973,13 +972,13 @@ Partial Public Class frmETDSReport
 
             ' Cell (5,2): Form 27Q, Q1, Revised.
             If sprStatus_Sheet1.Cells(5, 2).Value = True Then
-                TDSSumTable = "TDS_Form27QTDS_" & FY & "_Q1"
+                TDSSumTable = "TDS_NonResidentTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode" &
-                            " from `" & TDSSumTable & "` as deductee" &
-                            " inner join TDS_Form27QChallan_" & FY & "_Q1 as challan" &
+                            " from (" & str26QColumns & " From `" & TDSSumTable & "` Where Quarter='Q1') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised'" &
                             " order by deductee.DudecteeName"
@@ -989,13 +988,13 @@ Partial Public Class frmETDSReport
 
             ' Cell (5,3): Form 27Q, Q2, Revised.
             If sprStatus_Sheet1.Cells(5, 3).Value = True Then
-                TDSSumTable = "TDS_Form27QTDS_" & FY & "_Q2"
+                TDSSumTable = "TDS_NonResidentTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode" &
-                            " from `" & TDSSumTable & "` as deductee" &
-                            " inner join TDS_Form27QChallan_" & FY & "_Q2 as challan" &
+                            " from (" & str26QColumns & " From `" & TDSSumTable & "` Where Quarter='Q2') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised'" &
                             " order by deductee.DudecteeName"
@@ -1005,13 +1004,13 @@ Partial Public Class frmETDSReport
 
             ' Cell (5,4): Form 27Q, Q3, Revised.
             If sprStatus_Sheet1.Cells(5, 4).Value = True Then
-                TDSSumTable = "TDS_Form27QTDS_" & FY & "_Q3"
+                TDSSumTable = "TDS_NonResidentTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode" &
-                            " from `" & TDSSumTable & "` as deductee" &
-                            " inner join TDS_Form27QChallan_" & FY & "_Q3 as challan" &
+                            " from (" & str26QColumns & " From `" & TDSSumTable & "` Where Quarter='Q3') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised'" &
                             " order by deductee.DudecteeName"
@@ -1021,13 +1020,13 @@ Partial Public Class frmETDSReport
 
             ' Cell (5,5): Form 27Q, Q4, Revised.
             If sprStatus_Sheet1.Cells(5, 5).Value = True Then
-                TDSSumTable = "TDS_Form27QTDS_" & FY & "_Q4"
+                TDSSumTable = "TDS_NonResidentTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode" &
-                            " from `" & TDSSumTable & "` as deductee" &
-                            " inner join TDS_Form27QChallan_" & FY & "_Q4 as challan" &
+                            " from (" & str26QColumns & " From `" & TDSSumTable & "` Where Quarter='Q4') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised'" &
                             " order by deductee.DudecteeName"
@@ -1035,17 +1034,15 @@ Partial Public Class frmETDSReport
                 End If
             End If
 
-            ' Cell (6,2): Form 27EQ, Q1, Original. Here the deductee table is
-            ' TDS_Form27EQTDS_<FY>_Qn, while the challan table is still
-            ' TDS_Form27EQChallan_<FY>_Qn.
+            ' Cell (6,2): Form 27EQ, Q1, Original.
             If sprStatus_Sheet1.Cells(6, 2).Value = True Then
-                TDSSumTable = "TDS_Form27EQTDS_" & FY & "_Q1"
+                TDSSumTable = "TDS_NonSalaryTCSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.PartyPAN as PAN,deductee.PartyName as deducteeName,deductee.CollectionCode as SectionCode,deductee.DateOfTCS as DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxCollected as TotalTaxDeducted,deductee.RateOfTCS as RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode" &
-                            " from `" & TDSSumTable & "` as deductee" &
-                            " inner join TDS_Form27EQChallan_" & FY & "_Q1 as challan" &
+                            " from (" & str27EQColumns & " From `" & TDSSumTable & "` Where Quarter='Q1') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original'" &
                             " order by deductee.PartyName"
@@ -1055,13 +1052,13 @@ Partial Public Class frmETDSReport
 
             ' Cell (6,3): Form 27EQ, Q2, Original.
             If sprStatus_Sheet1.Cells(6, 3).Value = True Then
-                TDSSumTable = "TDS_Form27EQTDS_" & FY & "_Q2"
+                TDSSumTable = "TDS_NonSalaryTCSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.PartyPAN as PAN,deductee.PartyName as deducteeName,deductee.CollectionCode as SectionCode,deductee.DateOfTCS as DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxCollected as TotalTaxDeducted,deductee.RateOfTCS as RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode" &
-                            " from `" & TDSSumTable & "` as deductee" &
-                            " inner join TDS_Form27EQChallan_" & FY & "_Q2 as challan" &
+                            " from (" & str27EQColumns & " From `" & TDSSumTable & "` Where Quarter='Q2') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original'" &
                             " order by deductee.PartyName"
@@ -1071,13 +1068,13 @@ Partial Public Class frmETDSReport
 
             ' Cell (6,4): Form 27EQ, Q3, Original.
             If sprStatus_Sheet1.Cells(6, 4).Value = True Then
-                TDSSumTable = "TDS_Form27EQTDS_" & FY & "_Q3"
+                TDSSumTable = "TDS_NonSalaryTCSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.PartyPAN as PAN,deductee.PartyName as deducteeName,deductee.CollectionCode as SectionCode,deductee.DateOfTCS as DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxCollected as TotalTaxDeducted,deductee.RateOfTCS as RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode" &
-                            " from `" & TDSSumTable & "` as deductee" &
-                            " inner join TDS_Form27EQChallan_" & FY & "_Q3 as challan" &
+                            " from (" & str27EQColumns & " From `" & TDSSumTable & "` Where Quarter='Q3') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original'" &
                             " order by deductee.PartyName"
@@ -1087,13 +1084,13 @@ Partial Public Class frmETDSReport
 
             ' Cell (6,5): Form 27EQ, Q4, Original.
             If sprStatus_Sheet1.Cells(6, 5).Value = True Then
-                TDSSumTable = "TDS_Form27EQTDS_" & FY & "_Q4"
+                TDSSumTable = "TDS_NonSalaryTCSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.PartyPAN as PAN,deductee.PartyName as deducteeName,deductee.CollectionCode as SectionCode,deductee.DateOfTCS as DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxCollected as TotalTaxDeducted,deductee.RateOfTCS as RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode" &
-                            " from `" & TDSSumTable & "` as deductee" &
-                            " inner join TDS_Form27EQChallan_" & FY & "_Q4 as challan" &
+                            " from (" & str27EQColumns & " From `" & TDSSumTable & "` Where Quarter='Q4') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Original'" &
                             " order by deductee.PartyName"
@@ -1103,13 +1100,13 @@ Partial Public Class frmETDSReport
 
             ' Cell (7,2): Form 27EQ, Q1, Revised.
             If sprStatus_Sheet1.Cells(7, 2).Value = True Then
-                TDSSumTable = "TDS_Form27EQTDS_" & FY & "_Q1"
+                TDSSumTable = "TDS_NonSalaryTCSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.PartyPAN as PAN,deductee.PartyName as deducteeName,deductee.CollectionCode as SectionCode,deductee.DateOfTCS as DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxCollected as TotalTaxDeducted,deductee.RateOfTCS as RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode" &
-                            " from `" & TDSSumTable & "` as deductee" &
-                            " inner join TDS_Form27EQChallan_" & FY & "_Q1 as challan" &
+                            " from (" & str27EQColumns & " From `" & TDSSumTable & "` Where Quarter='Q1') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised'" &
                             " order by deductee.PartyName"
@@ -1119,13 +1116,13 @@ Partial Public Class frmETDSReport
 
             ' Cell (7,3): Form 27EQ, Q2, Revised.
             If sprStatus_Sheet1.Cells(7, 3).Value = True Then
-                TDSSumTable = "TDS_Form27EQTDS_" & FY & "_Q2"
+                TDSSumTable = "TDS_NonSalaryTCSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.PartyPAN as PAN,deductee.PartyName as deducteeName,deductee.CollectionCode as SectionCode,deductee.DateOfTCS as DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxCollected as TotalTaxDeducted,deductee.RateOfTCS as RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode" &
-                            " from `" & TDSSumTable & "` as deductee" &
-                            " inner join TDS_Form27EQChallan_" & FY & "_Q2 as challan" &
+                            " from (" & str27EQColumns & " From `" & TDSSumTable & "` Where Quarter='Q2') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised'" &
                             " order by deductee.PartyName"
@@ -1135,13 +1132,13 @@ Partial Public Class frmETDSReport
 
             ' Cell (7,4): Form 27EQ, Q3, Revised.
             If sprStatus_Sheet1.Cells(7, 4).Value = True Then
-                TDSSumTable = "TDS_Form27EQTDS_" & FY & "_Q3"
+                TDSSumTable = "TDS_NonSalaryTCSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.PartyPAN as PAN,deductee.PartyName as deducteeName,deductee.CollectionCode as SectionCode,deductee.DateOfTCS as DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxCollected as TotalTaxDeducted,deductee.RateOfTCS as RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode" &
-                            " from `" & TDSSumTable & "` as deductee" &
-                            " inner join TDS_Form27EQChallan_" & FY & "_Q3 as challan" &
+                            " from (" & str27EQColumns & " From `" & TDSSumTable & "` Where Quarter='Q3') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised'" &
                             " order by deductee.PartyName"
@@ -1151,13 +1148,13 @@ Partial Public Class frmETDSReport
 
             ' Cell (7,5): Form 27EQ, Q4, Revised.
             If sprStatus_Sheet1.Cells(7, 5).Value = True Then
-                TDSSumTable = "TDS_Form27EQTDS_" & FY & "_Q4"
+                TDSSumTable = "TDS_NonSalaryTCSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.PartyPAN as PAN,deductee.PartyName as deducteeName,deductee.CollectionCode as SectionCode,deductee.DateOfTCS as DateOfTDS," &
                             "deductee.AmountOfPayment,deductee.TotalTaxCollected as TotalTaxDeducted,deductee.RateOfTCS as RateOfTDS,challan.ChallanNo,challan.DateOfChallan,challan.BankBranchCode" &
-                            " from `" & TDSSumTable & "` as deductee" &
-                            " inner join TDS_Form27EQChallan_" & FY & "_Q4 as challan" &
+                            " from (" & str27EQColumns & " From `" & TDSSumTable & "` Where Quarter='Q4') as deductee" &
+                            " inner join " & strChallanTable & " as challan" &
                             " on deductee.AssesseeNo=challan.AssesseeNo and deductee.AssesseeNo=" + strAssesseeNo + " and challan.AssesseeNo=" + strAssesseeNo + " and challan.SrNo=deductee.ChallanRowNo " &
                             "and deductee.ReturnType=challan.ReturnType and challan.ReturnType='Revised'" &
                             " order by deductee.PartyName"

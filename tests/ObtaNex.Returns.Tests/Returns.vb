@@ -17,7 +17,8 @@ Public Module Returns
         Dim n = (DateTime.Now.Ticks \ 10000 Mod 100000).ToString("00000")
         Dim pan = "ZQXPR" & n.Substring(1) & "K"
         Sql("Insert into TDS_AssesseeInfo (PAN, TAN, Assessee_Name, City) values ('" & pan & "', 'PNEZ" & n & "Q', 'Return Deductor', 'Pune')")
-        Dim no = CStr(Sql("Select AssesseeNo from TDS_AssesseeInfo where PAN='" & pan & "'"))
+        ' The PAN comes round again every ten seconds: the assessee just added is the newest with it.
+        Dim no = CStr(Sql("Select Max(AssesseeNo) from TDS_AssesseeInfo where PAN='" & pan & "'"))
         Ui.Run(Sub()
                    Field(Of Control)(List(), "txtSearch").Text = pan
                    Click(List(), "PANToolStripMenuItem_Click")
