@@ -56,11 +56,11 @@ Partial Public Class frmTDSReportFor3CD
         End If
         ' A quarter is read only when a return type was chosen and its challan table exists.
         ' Querying a missing table would raise an error and abort every later section.
-        If str24Q1ReturnType <> "" And TaxPro_TDS.CheckTableExist(strChallanTable24Q1) = True Then
+        If str24Q1ReturnType <> "" And TaxPro_TDS.CheckTableExist(strYearTable24Q) = True Then
             ' Rows marked Delete are left out. Isnull keeps rows whose UpdationMode is null. Rows
             ' without interest, challan number or date are filtered here, so the loop only sees
             ' usable deposits.
-            sqlstring = "Select Interest,ChallanNo,BSRCode,DateOfDeposit From [" & strChallanTable24Q1 & "] Where AssesseeNo = @AssesseeNo And ReturnType='" & str24Q1ReturnType & "'" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And Interest > 0 And ChallanNo <> '' And DateOfDeposit <> ''"
+            sqlstring = "Select Interest,ChallanNo,BSRCode,DateOfDeposit From " & strChallanTable24Q1 & " Where AssesseeNo = @AssesseeNo And ReturnType='" & str24Q1ReturnType & "'" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And Interest > 0 And ChallanNo <> '' And DateOfDeposit <> ''"
 
             DataGateway.CheckDatabaseConnection()
             cmdChallan = New SqlCommand(sqlstring, cnTPTDS)
@@ -127,8 +127,8 @@ Partial Public Class frmTDSReportFor3CD
         ElseIf sprStatus_Sheet1.Cells(0, 3).Value = True Then
             str24Q2ReturnType = "Original"
         End If
-        If str24Q2ReturnType <> "" And TaxPro_TDS.CheckTableExist(strChallanTable24Q2) = True Then
-            sqlstring = "Select Interest,ChallanNo,BSRCode,DateOfDeposit From [" & strChallanTable24Q2 & "] Where AssesseeNo = @AssesseeNo And ReturnType='" & str24Q2ReturnType & "'" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And Interest > 0 And ChallanNo <> '' And DateOfDeposit <> ''"
+        If str24Q2ReturnType <> "" And TaxPro_TDS.CheckTableExist(strYearTable24Q) = True Then
+            sqlstring = "Select Interest,ChallanNo,BSRCode,DateOfDeposit From " & strChallanTable24Q2 & " Where AssesseeNo = @AssesseeNo And ReturnType='" & str24Q2ReturnType & "'" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And Interest > 0 And ChallanNo <> '' And DateOfDeposit <> ''"
 
             DataGateway.CheckDatabaseConnection()
             cmdChallan = New SqlCommand(sqlstring, cnTPTDS)
@@ -168,8 +168,8 @@ Partial Public Class frmTDSReportFor3CD
         ElseIf sprStatus_Sheet1.Cells(0, 4).Value = True Then
             str24Q3ReturnType = "Original"
         End If
-        If str24Q3ReturnType <> "" And TaxPro_TDS.CheckTableExist(strChallanTable24Q3) = True Then
-            sqlstring = "Select Interest,ChallanNo,BSRCode,DateOfDeposit From [" & strChallanTable24Q3 & "] Where AssesseeNo = @AssesseeNo And ReturnType='" & str24Q3ReturnType & "'" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And Interest > 0 And ChallanNo <> '' And DateOfDeposit <> ''"
+        If str24Q3ReturnType <> "" And TaxPro_TDS.CheckTableExist(strYearTable24Q) = True Then
+            sqlstring = "Select Interest,ChallanNo,BSRCode,DateOfDeposit From " & strChallanTable24Q3 & " Where AssesseeNo = @AssesseeNo And ReturnType='" & str24Q3ReturnType & "'" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And Interest > 0 And ChallanNo <> '' And DateOfDeposit <> ''"
 
             DataGateway.CheckDatabaseConnection()
             cmdChallan = New SqlCommand(sqlstring, cnTPTDS)
@@ -210,8 +210,8 @@ Partial Public Class frmTDSReportFor3CD
         ElseIf sprStatus_Sheet1.Cells(0, 5).Value = True Then
             str24Q4ReturnType = "Original"
         End If
-        If str24Q4ReturnType <> "" And TaxPro_TDS.CheckTableExist(strChallanTable24Q4) = True Then
-            sqlstring = "Select Interest,ChallanNo,BSRCode,DateOfDeposit From [" & strChallanTable24Q4 & "] Where AssesseeNo = @AssesseeNo And ReturnType='" & str24Q4ReturnType & "'" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And Interest > 0 And ChallanNo <> '' And DateOfDeposit <> ''"
+        If str24Q4ReturnType <> "" And TaxPro_TDS.CheckTableExist(strYearTable24Q) = True Then
+            sqlstring = "Select Interest,ChallanNo,BSRCode,DateOfDeposit From " & strChallanTable24Q4 & " Where AssesseeNo = @AssesseeNo And ReturnType='" & str24Q4ReturnType & "'" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And Interest > 0 And ChallanNo <> '' And DateOfDeposit <> ''"
 
             DataGateway.CheckDatabaseConnection()
             cmdChallan = New SqlCommand(sqlstring, cnTPTDS)
@@ -252,11 +252,11 @@ Partial Public Class frmTDSReportFor3CD
         ElseIf sprStatus_Sheet1.Cells(2, 2).Value = True Then
             str26Q1ReturnType = "Original"
         End If
-        If str26Q1ReturnType <> "" And TaxPro_TDS.CheckTableExist(strChallanTable26Q1) = True Then
+        If str26Q1ReturnType <> "" And TaxPro_TDS.CheckTableExist(strYearTable26Q) = True Then
             ' The 26Q tables name these fields ChallanDDOSNo, BankBranchCodeReceiptNo and
             ' DateOfChallan. They are stored as ChallanSrNo, BSRCode and DateOfPayment, so the
             ' duplicate check compares them with 24Q rows.
-            sqlstring = "Select Interest,ChallanDDOSNo,BankBranchCodeReceiptNo,DateOfChallan From [" & strChallanTable26Q1 & "] Where AssesseeNo = @AssesseeNo And ReturnType='" & str26Q1ReturnType & "'" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And Interest > 0 And ChallanDDOSNo <> '' And DateOfChallan <> ''"
+            sqlstring = "Select Interest,ChallanDDOSNo,BankBranchCodeReceiptNo,DateOfChallan From " & strChallanTable26Q1 & " Where AssesseeNo = @AssesseeNo And ReturnType='" & str26Q1ReturnType & "'" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And Interest > 0 And ChallanDDOSNo <> '' And DateOfChallan <> ''"
 
             DataGateway.CheckDatabaseConnection()
             cmdChallan = New SqlCommand(sqlstring, cnTPTDS)
@@ -296,8 +296,8 @@ Partial Public Class frmTDSReportFor3CD
         ElseIf sprStatus_Sheet1.Cells(2, 3).Value = True Then
             str26Q2ReturnType = "Original"
         End If
-        If str26Q2ReturnType <> "" And TaxPro_TDS.CheckTableExist(strChallanTable26Q2) = True Then
-            sqlstring = "Select Interest,ChallanDDOSNo,BankBranchCodeReceiptNo,DateOfChallan From [" & strChallanTable26Q2 & "] Where AssesseeNo = @AssesseeNo And ReturnType='" & str26Q2ReturnType & "'" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And Interest > 0 And ChallanDDOSNo <> '' And DateOfChallan <> ''"
+        If str26Q2ReturnType <> "" And TaxPro_TDS.CheckTableExist(strYearTable26Q) = True Then
+            sqlstring = "Select Interest,ChallanDDOSNo,BankBranchCodeReceiptNo,DateOfChallan From " & strChallanTable26Q2 & " Where AssesseeNo = @AssesseeNo And ReturnType='" & str26Q2ReturnType & "'" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And Interest > 0 And ChallanDDOSNo <> '' And DateOfChallan <> ''"
 
             DataGateway.CheckDatabaseConnection()
             cmdChallan = New SqlCommand(sqlstring, cnTPTDS)
@@ -338,8 +338,8 @@ Partial Public Class frmTDSReportFor3CD
         ElseIf sprStatus_Sheet1.Cells(2, 4).Value = True Then
             str26Q3ReturnType = "Original"
         End If
-        If str26Q3ReturnType <> "" And TaxPro_TDS.CheckTableExist(strChallanTable26Q3) = True Then
-            sqlstring = "Select Interest,ChallanDDOSNo,BankBranchCodeReceiptNo,DateOfChallan From [" & strChallanTable26Q3 & "] Where AssesseeNo = @AssesseeNo And ReturnType='" & str26Q3ReturnType & "'" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And Interest > 0 And ChallanDDOSNo <> '' And DateOfChallan <> ''"
+        If str26Q3ReturnType <> "" And TaxPro_TDS.CheckTableExist(strYearTable26Q) = True Then
+            sqlstring = "Select Interest,ChallanDDOSNo,BankBranchCodeReceiptNo,DateOfChallan From " & strChallanTable26Q3 & " Where AssesseeNo = @AssesseeNo And ReturnType='" & str26Q3ReturnType & "'" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And Interest > 0 And ChallanDDOSNo <> '' And DateOfChallan <> ''"
 
             DataGateway.CheckDatabaseConnection()
             cmdChallan = New SqlCommand(sqlstring, cnTPTDS)
@@ -379,8 +379,8 @@ Partial Public Class frmTDSReportFor3CD
         ElseIf sprStatus_Sheet1.Cells(2, 5).Value = True Then
             str26Q4ReturnType = "Original"
         End If
-        If str26Q4ReturnType <> "" And TaxPro_TDS.CheckTableExist(strChallanTable26Q4) = True Then
-            sqlstring = "Select Interest,ChallanDDOSNo,BankBranchCodeReceiptNo,DateOfChallan From [" & strChallanTable26Q4 & "] Where AssesseeNo = @AssesseeNo And ReturnType='" & str26Q4ReturnType & "'" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And Interest > 0 And ChallanDDOSNo <> '' And DateOfChallan <> ''"
+        If str26Q4ReturnType <> "" And TaxPro_TDS.CheckTableExist(strYearTable26Q) = True Then
+            sqlstring = "Select Interest,ChallanDDOSNo,BankBranchCodeReceiptNo,DateOfChallan From " & strChallanTable26Q4 & " Where AssesseeNo = @AssesseeNo And ReturnType='" & str26Q4ReturnType & "'" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And Interest > 0 And ChallanDDOSNo <> '' And DateOfChallan <> ''"
 
             DataGateway.CheckDatabaseConnection()
             cmdChallan = New SqlCommand(sqlstring, cnTPTDS)
@@ -421,10 +421,10 @@ Partial Public Class frmTDSReportFor3CD
         ElseIf sprStatus_Sheet1.Cells(4, 2).Value = True Then
             str27Q1ReturnType = "Original"
         End If
-        If str27Q1ReturnType <> "" And TaxPro_TDS.CheckTableExist(strChallanTable27Q1) = True Then
+        If str27Q1ReturnType <> "" And TaxPro_TDS.CheckTableExist(strYearTable27Q) = True Then
             ' The 27Q tables use ChallanNo, BankBranchCode and DateOfChallan. They map to the same
             ' summary columns as the other forms.
-            sqlstring = "Select Interest,ChallanNo,BankBranchCode,DateOfChallan From [" & strChallanTable27Q1 & "] Where AssesseeNo = @AssesseeNo And ReturnType='" & str27Q1ReturnType & "'" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And Interest > 0 And ChallanNo <> '' And DateOfChallan <> ''"
+            sqlstring = "Select Interest,ChallanNo,BankBranchCode,DateOfChallan From " & strChallanTable27Q1 & " Where AssesseeNo = @AssesseeNo And ReturnType='" & str27Q1ReturnType & "'" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And Interest > 0 And ChallanNo <> '' And DateOfChallan <> ''"
 
             DataGateway.CheckDatabaseConnection()
             cmdChallan = New SqlCommand(sqlstring, cnTPTDS)
@@ -464,8 +464,8 @@ Partial Public Class frmTDSReportFor3CD
         ElseIf sprStatus_Sheet1.Cells(4, 3).Value = True Then
             str27Q2ReturnType = "Original"
         End If
-        If str27Q2ReturnType <> "" And TaxPro_TDS.CheckTableExist(strChallanTable27Q2) = True Then
-            sqlstring = "Select Interest,ChallanNo,BankBranchCode,DateOfChallan From [" & strChallanTable27Q2 & "] Where AssesseeNo = @AssesseeNo And ReturnType='" & str27Q2ReturnType & "'" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And Interest > 0 And ChallanNo <> '' And DateOfChallan <> ''"
+        If str27Q2ReturnType <> "" And TaxPro_TDS.CheckTableExist(strYearTable27Q) = True Then
+            sqlstring = "Select Interest,ChallanNo,BankBranchCode,DateOfChallan From " & strChallanTable27Q2 & " Where AssesseeNo = @AssesseeNo And ReturnType='" & str27Q2ReturnType & "'" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And Interest > 0 And ChallanNo <> '' And DateOfChallan <> ''"
 
             DataGateway.CheckDatabaseConnection()
             cmdChallan = New SqlCommand(sqlstring, cnTPTDS)
@@ -506,8 +506,8 @@ Partial Public Class frmTDSReportFor3CD
         ElseIf sprStatus_Sheet1.Cells(4, 4).Value = True Then
             str27Q3ReturnType = "Original"
         End If
-        If str27Q3ReturnType <> "" And TaxPro_TDS.CheckTableExist(strChallanTable27Q3) = True Then
-            sqlstring = "Select Interest,ChallanNo,BankBranchCode,DateOfChallan From [" & strChallanTable27Q3 & "] Where AssesseeNo = @AssesseeNo And ReturnType='" & str27Q3ReturnType & "'" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And Interest > 0 And ChallanNo <> '' And DateOfChallan <> ''"
+        If str27Q3ReturnType <> "" And TaxPro_TDS.CheckTableExist(strYearTable27Q) = True Then
+            sqlstring = "Select Interest,ChallanNo,BankBranchCode,DateOfChallan From " & strChallanTable27Q3 & " Where AssesseeNo = @AssesseeNo And ReturnType='" & str27Q3ReturnType & "'" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And Interest > 0 And ChallanNo <> '' And DateOfChallan <> ''"
 
             DataGateway.CheckDatabaseConnection()
             cmdChallan = New SqlCommand(sqlstring, cnTPTDS)
@@ -547,8 +547,8 @@ Partial Public Class frmTDSReportFor3CD
         ElseIf sprStatus_Sheet1.Cells(4, 5).Value = True Then
             str27Q4ReturnType = "Original"
         End If
-        If str27Q4ReturnType <> "" And TaxPro_TDS.CheckTableExist(strChallanTable27Q4) = True Then
-            sqlstring = "Select Interest,ChallanNo,BankBranchCode,DateOfChallan From [" & strChallanTable27Q4 & "] Where AssesseeNo = @AssesseeNo And ReturnType='" & str27Q4ReturnType & "'" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And Interest > 0 And ChallanNo <> '' And DateOfChallan <> ''"
+        If str27Q4ReturnType <> "" And TaxPro_TDS.CheckTableExist(strYearTable27Q) = True Then
+            sqlstring = "Select Interest,ChallanNo,BankBranchCode,DateOfChallan From " & strChallanTable27Q4 & " Where AssesseeNo = @AssesseeNo And ReturnType='" & str27Q4ReturnType & "'" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And Interest > 0 And ChallanNo <> '' And DateOfChallan <> ''"
 
             DataGateway.CheckDatabaseConnection()
             cmdChallan = New SqlCommand(sqlstring, cnTPTDS)
@@ -589,9 +589,9 @@ Partial Public Class frmTDSReportFor3CD
         ElseIf sprStatus_Sheet1.Cells(6, 2).Value = True Then
             str27EQ1ReturnType = "Original"
         End If
-        If str27EQ1ReturnType <> "" And TaxPro_TDS.CheckTableExist(strChallanTable27EQ1) = True Then
+        If str27EQ1ReturnType <> "" And TaxPro_TDS.CheckTableExist(strYearTable27EQ) = True Then
             ' The 27EQ tables share the 27Q column names and the same mapping.
-            sqlstring = "Select Interest,ChallanNo,BankBranchCode,DateOfChallan From [" & strChallanTable27EQ1 & "] Where AssesseeNo = @AssesseeNo And ReturnType='" & str27EQ1ReturnType & "'" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And Interest > 0 And ChallanNo <> '' And DateOfChallan <> ''"
+            sqlstring = "Select Interest,ChallanNo,BankBranchCode,DateOfChallan From " & strChallanTable27EQ1 & " Where AssesseeNo = @AssesseeNo And ReturnType='" & str27EQ1ReturnType & "'" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And Interest > 0 And ChallanNo <> '' And DateOfChallan <> ''"
 
             DataGateway.CheckDatabaseConnection()
             cmdChallan = New SqlCommand(sqlstring, cnTPTDS)
@@ -631,8 +631,8 @@ Partial Public Class frmTDSReportFor3CD
         ElseIf sprStatus_Sheet1.Cells(6, 3).Value = True Then
             str27EQ2ReturnType = "Original"
         End If
-        If str27EQ2ReturnType <> "" And TaxPro_TDS.CheckTableExist(strChallanTable27EQ2) = True Then
-            sqlstring = "Select Interest,ChallanNo,BankBranchCode,DateOfChallan From [" & strChallanTable27EQ2 & "] Where AssesseeNo = @AssesseeNo And ReturnType='" & str27EQ2ReturnType & "'" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And Interest > 0 And ChallanNo <> '' And DateOfChallan <> ''"
+        If str27EQ2ReturnType <> "" And TaxPro_TDS.CheckTableExist(strYearTable27EQ) = True Then
+            sqlstring = "Select Interest,ChallanNo,BankBranchCode,DateOfChallan From " & strChallanTable27EQ2 & " Where AssesseeNo = @AssesseeNo And ReturnType='" & str27EQ2ReturnType & "'" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And Interest > 0 And ChallanNo <> '' And DateOfChallan <> ''"
 
             DataGateway.CheckDatabaseConnection()
             cmdChallan = New SqlCommand(sqlstring, cnTPTDS)
@@ -673,8 +673,8 @@ Partial Public Class frmTDSReportFor3CD
         ElseIf sprStatus_Sheet1.Cells(6, 4).Value = True Then
             str27EQ3ReturnType = "Original"
         End If
-        If str27EQ3ReturnType <> "" And TaxPro_TDS.CheckTableExist(strChallanTable27EQ3) = True Then
-            sqlstring = "Select Interest,ChallanNo,BankBranchCode,DateOfChallan From [" & strChallanTable27EQ3 & "] Where AssesseeNo = @AssesseeNo And ReturnType='" & str27EQ3ReturnType & "'" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And Interest > 0 And ChallanNo <> '' And DateOfChallan <> ''"
+        If str27EQ3ReturnType <> "" And TaxPro_TDS.CheckTableExist(strYearTable27EQ) = True Then
+            sqlstring = "Select Interest,ChallanNo,BankBranchCode,DateOfChallan From " & strChallanTable27EQ3 & " Where AssesseeNo = @AssesseeNo And ReturnType='" & str27EQ3ReturnType & "'" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And Interest > 0 And ChallanNo <> '' And DateOfChallan <> ''"
 
             DataGateway.CheckDatabaseConnection()
             cmdChallan = New SqlCommand(sqlstring, cnTPTDS)
@@ -715,8 +715,8 @@ Partial Public Class frmTDSReportFor3CD
         ElseIf sprStatus_Sheet1.Cells(6, 5).Value = True Then
             str27EQ4ReturnType = "Original"
         End If
-        If str27EQ4ReturnType <> "" And TaxPro_TDS.CheckTableExist(strChallanTable27EQ4) = True Then
-            sqlstring = "Select Interest,ChallanNo,BankBranchCode,DateOfChallan From [" & strChallanTable27EQ4 & "] Where AssesseeNo = @AssesseeNo And ReturnType='" & str27EQ4ReturnType & "'" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And Interest > 0 And ChallanNo <> '' And DateOfChallan <> ''"
+        If str27EQ4ReturnType <> "" And TaxPro_TDS.CheckTableExist(strYearTable27EQ) = True Then
+            sqlstring = "Select Interest,ChallanNo,BankBranchCode,DateOfChallan From " & strChallanTable27EQ4 & " Where AssesseeNo = @AssesseeNo And ReturnType='" & str27EQ4ReturnType & "'" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And Interest > 0 And ChallanNo <> '' And DateOfChallan <> ''"
 
             DataGateway.CheckDatabaseConnection()
             cmdChallan = New SqlCommand(sqlstring, cnTPTDS)

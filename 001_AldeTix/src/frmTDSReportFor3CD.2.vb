@@ -206,52 +206,70 @@ PROC_ERR:
         'Below function is used to load the status
         LoadStatus()
 
-        'Temp Tables
-        strTable24Q1 = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
-        ' Each quarter table name uses the year text with "-" changed to "_". A year text of "X-Y"
-        ' gives TDS_Form24QTDS_X_Y_Q2.
-        strTable24Q2 = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
-        strTable24Q3 = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
-        strTable24Q4 = "TDS_Form24QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
+        ' The return forms keep a year's rows in one table, each row marked with its quarter: 001's
+        ' Forms 138/140/144/143 name it with the year's "_", 006's 24Q/26Q/27Q/27EQ forms with the
+        ' year as shown. Each quarter is read from it under the column names the statements below
+        ' use, and its challans from TDS_ComputationChallan, those its rows are tagged to
+        ' (TagedChallanID). Form 140 saves a section as its return code ("94C" for 194C), which is
+        ' read under the section the report lists.
+        If Me.GetType.Namespace = "ObtaNex" Then
+            strYearTable24Q = "TDS_SalaryTDSTransaction_" & lblFY.Text
+            strYearTable26Q = "TDS_NonSalaryTDSTransaction_" & lblFY.Text
+            strYearTable27Q = "TDS_NonResidentTDSTransaction_" & lblFY.Text
+            strYearTable27EQ = "TDS_NonSalaryTCSTransaction_" & lblFY.Text
+        Else
+            strYearTable24Q = "TDSForm138_SalaryTDSTransaction_" & lblFY.Text.Replace("-", "_")
+            strYearTable26Q = "TDSForm140_NonSalaryTDSTransaction_" & lblFY.Text.Replace("-", "_")
+            strYearTable27Q = "TDSForm144_NonResidentTDSTransaction_" & lblFY.Text.Replace("-", "_")
+            strYearTable27EQ = "TDSForm143_NonSalaryTCSTransaction_" & lblFY.Text.Replace("-", "_")
+        End If
+        Dim str24Q As String = "(Select AssesseeNo, ReturnType, UpdationMode, TDSSection As SectionCode, AmountPaid, ReasonForDeduction As Reason, TotalTDS As TotalTDSDeducted, TagedChallanID As ChallanNo From [" & strYearTable24Q & "] Where Quarter = '"
+        Dim str26Q As String = "(Select AssesseeNo, ReturnType, UpdationMode, Case When TDSSection Like '9%' Then '1' + TDSSection Else TDSSection End As SectionCode, AmountPaid As AmountOfPayment, ReasonForDeduction As ReasonForNonDed, TotalTDS As TotalTaxDeducted, TagedChallanID As ChallanRowNo From [" & strYearTable26Q & "] Where Quarter = '"
+        Dim str27Q As String = "(Select AssesseeNo, ReturnType, UpdationMode, TDSSection As SectionCode, AmountPaid As AmountOfPayment, ReasonForDeduction As ReasonForNonDed, TotalTDS As TotalTaxDeducted, TagedChallanID As ChallanRowNo From [" & strYearTable27Q & "] Where Quarter = '"
+        Dim str27EQ As String = "(Select AssesseeNo, ReturnType, UpdationMode, TDSSection As CollectionCode, AmountPaid As AmountOfPayment, ReasonForDeduction As ReasonForNonDed, TotalTDS As TotalTaxCollected, TagedChallanID As ChallanRowNo From [" & strYearTable27EQ & "] Where Quarter = '"
+        Dim strChallan As String = "(Select AssesseeNo, ReturnType, UpdationMode, Interest, ChallanNo, BSRCode, DateOfDeposit, ChallanNo As ChallanDDOSNo, BSRCode As BankBranchCodeReceiptNo, BSRCode As BankBranchCode, DateOfDeposit As DateOfChallan From TDS_ComputationChallan Where ChallanID IN (Select TagedChallanID From ["
 
-        strTable26Q1 = "TDS_Form26QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
-        strTable26Q2 = "TDS_Form26QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
-        strTable26Q3 = "TDS_Form26QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
-        strTable26Q4 = "TDS_Form26QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
+        strTable24Q1 = str24Q & "Q1') T"
+        strTable24Q2 = str24Q & "Q2') T"
+        strTable24Q3 = str24Q & "Q3') T"
+        strTable24Q4 = str24Q & "Q4') T"
 
-        strTable27Q1 = "TDS_Form27QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
-        strTable27Q2 = "TDS_Form27QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
-        strTable27Q3 = "TDS_Form27QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
-        strTable27Q4 = "TDS_Form27QTDS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
-        strTable27EQ1 = "TDS_Form27EQTCS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
-        strTable27EQ2 = "TDS_Form27EQTCS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
-        strTable27EQ3 = "TDS_Form27EQTCS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
-        strTable27EQ4 = "TDS_Form27EQTCS_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
+        strTable26Q1 = str26Q & "Q1') T"
+        strTable26Q2 = str26Q & "Q2') T"
+        strTable26Q3 = str26Q & "Q3') T"
+        strTable26Q4 = str26Q & "Q4') T"
 
-        ' Challan tables follow the same rule: form prefix, year with "_" in place of "-", then
-        ' the quarter suffix Q1 to Q4.
-        strChallanTable24Q1 = "TDS_Form24QChallan_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
-        strChallanTable24Q2 = "TDS_Form24QChallan_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
-        strChallanTable24Q3 = "TDS_Form24QChallan_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
-        strChallanTable24Q4 = "TDS_Form24QChallan_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
+        strTable27Q1 = str27Q & "Q1') T"
+        strTable27Q2 = str27Q & "Q2') T"
+        strTable27Q3 = str27Q & "Q3') T"
+        strTable27Q4 = str27Q & "Q4') T"
+        strTable27EQ1 = str27EQ & "Q1') T"
+        strTable27EQ2 = str27EQ & "Q2') T"
+        strTable27EQ3 = str27EQ & "Q3') T"
+        strTable27EQ4 = str27EQ & "Q4') T"
 
-        strChallanTable26Q1 = "TDS_Form26QChallan_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
-        strChallanTable26Q2 = "TDS_Form26QChallan_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
-        strChallanTable26Q3 = "TDS_Form26QChallan_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
-        strChallanTable26Q4 = "TDS_Form26QChallan_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
+        strChallanTable24Q1 = strChallan & strYearTable24Q & "] Where Quarter = 'Q1')) T"
+        strChallanTable24Q2 = strChallan & strYearTable24Q & "] Where Quarter = 'Q2')) T"
+        strChallanTable24Q3 = strChallan & strYearTable24Q & "] Where Quarter = 'Q3')) T"
+        strChallanTable24Q4 = strChallan & strYearTable24Q & "] Where Quarter = 'Q4')) T"
 
-        strChallanTable27Q1 = "TDS_Form27QChallan_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
-        strChallanTable27Q2 = "TDS_Form27QChallan_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
-        strChallanTable27Q3 = "TDS_Form27QChallan_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
-        strChallanTable27Q4 = "TDS_Form27QChallan_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
+        strChallanTable26Q1 = strChallan & strYearTable26Q & "] Where Quarter = 'Q1')) T"
+        strChallanTable26Q2 = strChallan & strYearTable26Q & "] Where Quarter = 'Q2')) T"
+        strChallanTable26Q3 = strChallan & strYearTable26Q & "] Where Quarter = 'Q3')) T"
+        strChallanTable26Q4 = strChallan & strYearTable26Q & "] Where Quarter = 'Q4')) T"
 
-        strChallanTable27EQ1 = "TDS_Form27EQChallan_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q1"
-        strChallanTable27EQ2 = "TDS_Form27EQChallan_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q2"
-        strChallanTable27EQ3 = "TDS_Form27EQChallan_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q3"
-        strChallanTable27EQ4 = "TDS_Form27EQChallan_" & frmAssesseeIndex.cboFY.Text.Replace("-", "_") & "_Q4"
+        strChallanTable27Q1 = strChallan & strYearTable27Q & "] Where Quarter = 'Q1')) T"
+        strChallanTable27Q2 = strChallan & strYearTable27Q & "] Where Quarter = 'Q2')) T"
+        strChallanTable27Q3 = strChallan & strYearTable27Q & "] Where Quarter = 'Q3')) T"
+        strChallanTable27Q4 = strChallan & strYearTable27Q & "] Where Quarter = 'Q4')) T"
 
-        ' These names take lblFY.Text as it is, with the hyphen kept. They do not follow the
-        ' underscore form used for the quarter tables.
+        strChallanTable27EQ1 = strChallan & strYearTable27EQ & "] Where Quarter = 'Q1')) T"
+        strChallanTable27EQ2 = strChallan & strYearTable27EQ & "] Where Quarter = 'Q2')) T"
+        strChallanTable27EQ3 = strChallan & strYearTable27EQ & "] Where Quarter = 'Q3')) T"
+        strChallanTable27EQ4 = strChallan & strYearTable27EQ & "] Where Quarter = 'Q4')) T"
+
+        ' These names take lblFY.Text as it is, with the hyphen kept, unlike 001's year tables
+        ' above.
         strSalaryComputationTable = "TDS_SalaryTDSTransaction_" & lblFY.Text
         strNonSalaryComputationTable = "TDS_NonSalaryTDSTransaction_" & lblFY.Text
         strNonResidentComputationTable = "TDS_NonResidentTDSTransaction_" & lblFY.Text

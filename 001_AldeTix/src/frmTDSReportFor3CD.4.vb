@@ -55,13 +55,13 @@ Partial Public Class frmTDSReportFor3CD
 
     ' "And" does not short-circuit, so CheckTableExist is called even when neither box is ticked.
     ' A quarter is only read when a return type is set and its table exists.
-    If str24Q1ReturnType <> "" And CheckTableExist(strTable24Q1) Then
+    If str24Q1ReturnType <> "" And CheckTableExist(strYearTable24Q) Then
       ' A table name cannot be passed as a SQL parameter, so it is joined into the text.
       ' AssesseeNo, FY and ReturnType go in as parameters. DISTINCT works only within one
       ' quarter's table, so a section used in several quarters is inserted once per quarter here.
       ' The duplicates are collapsed later.
       strSQL24Q = "Insert INTO [TDS_TDSTCSSummary_3CD]  (AssesseeNo,FY,SectionCode) " &
-       "Select Distinct AssesseeNo, @FY, SectionCode  From [" & strTable24Q1 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
+       "Select Distinct AssesseeNo, @FY, SectionCode  From " & strTable24Q1 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
        " And Isnull(UpdationMode,'') Not IN ('Delete') " &
        " Order By SectionCode"
 
@@ -83,9 +83,9 @@ Partial Public Class frmTDSReportFor3CD
       str24Q2ReturnType = "Original"
     End If
 
-    If str24Q2ReturnType <> "" And CheckTableExist(strTable24Q2) Then
+    If str24Q2ReturnType <> "" And CheckTableExist(strYearTable24Q) Then
       strSQL24Q = "Insert INTO [TDS_TDSTCSSummary_3CD]  (AssesseeNo,FY,SectionCode) " &
-        "Select Distinct AssesseeNo, @FY, SectionCode  From [" & strTable24Q2 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
+        "Select Distinct AssesseeNo, @FY, SectionCode  From " & strTable24Q2 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
         " And Isnull(UpdationMode,'') Not IN ('Delete') " &
        " Order By SectionCode"
 
@@ -107,9 +107,9 @@ Partial Public Class frmTDSReportFor3CD
       str24Q3ReturnType = "Original"
     End If
 
-    If str24Q3ReturnType <> "" And CheckTableExist(strTable24Q3) Then
+    If str24Q3ReturnType <> "" And CheckTableExist(strYearTable24Q) Then
       strSQL24Q = "Insert INTO [TDS_TDSTCSSummary_3CD]  (AssesseeNo,FY,SectionCode) " &
-        "Select Distinct AssesseeNo, @FY, SectionCode  From [" & strTable24Q3 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
+        "Select Distinct AssesseeNo, @FY, SectionCode  From " & strTable24Q3 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
         " And Isnull(UpdationMode,'') Not IN ('Delete') " &
        " Order By SectionCode"
 
@@ -131,9 +131,9 @@ Partial Public Class frmTDSReportFor3CD
       str24Q4ReturnType = "Original"
     End If
 
-    If str24Q4ReturnType <> "" And CheckTableExist(strTable24Q4) Then
+    If str24Q4ReturnType <> "" And CheckTableExist(strYearTable24Q) Then
       strSQL24Q = "Insert INTO [TDS_TDSTCSSummary_3CD]  (AssesseeNo,FY,SectionCode) " &
-        "Select Distinct AssesseeNo, @FY, SectionCode  From [" & strTable24Q4 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
+        "Select Distinct AssesseeNo, @FY, SectionCode  From " & strTable24Q4 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
         " And Isnull(UpdationMode,'') Not IN ('Delete') " &
        " Order By SectionCode"
 
@@ -155,9 +155,9 @@ Partial Public Class frmTDSReportFor3CD
       str26Q1ReturnType = "Original"
     End If
 
-    If str26Q1ReturnType <> "" And CheckTableExist(strTable26Q1) Then
+    If str26Q1ReturnType <> "" And CheckTableExist(strYearTable26Q) Then
       strSQL26Q = "Insert INTO [TDS_TDSTCSSummary_3CD]  (AssesseeNo,FY,SectionCode) " &
-        "Select Distinct AssesseeNo, @FY, SectionCode  From [" & strTable26Q1 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
+        "Select Distinct AssesseeNo, @FY, SectionCode  From " & strTable26Q1 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
         " And Isnull(UpdationMode,'') Not IN ('Delete') " &
        " Order By SectionCode"
 
@@ -179,9 +179,9 @@ Partial Public Class frmTDSReportFor3CD
       str26Q2ReturnType = "Original"
     End If
 
-    If str26Q2ReturnType <> "" And CheckTableExist(strTable26Q2) Then
+    If str26Q2ReturnType <> "" And CheckTableExist(strYearTable26Q) Then
       strSQL26Q = "Insert INTO [TDS_TDSTCSSummary_3CD]  (AssesseeNo,FY,SectionCode) " &
-        "Select Distinct AssesseeNo, @FY, SectionCode  From [" & strTable26Q2 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
+        "Select Distinct AssesseeNo, @FY, SectionCode  From " & strTable26Q2 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
         " And Isnull(UpdationMode,'') Not IN ('Delete') " &
        " Order By SectionCode"
 
@@ -203,9 +203,9 @@ Partial Public Class frmTDSReportFor3CD
       str26Q3ReturnType = "Original"
     End If
 
-    If str26Q3ReturnType <> "" And CheckTableExist(strTable26Q3) Then
+    If str26Q3ReturnType <> "" And CheckTableExist(strYearTable26Q) Then
       strSQL26Q = "Insert INTO [TDS_TDSTCSSummary_3CD]  (AssesseeNo,FY,SectionCode) " &
-        "Select Distinct AssesseeNo, @FY, SectionCode  From [" & strTable26Q3 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
+        "Select Distinct AssesseeNo, @FY, SectionCode  From " & strTable26Q3 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
         " And Isnull(UpdationMode,'') Not IN ('Delete') " &
        " Order By SectionCode"
 
@@ -227,9 +227,9 @@ Partial Public Class frmTDSReportFor3CD
       str26Q4ReturnType = "Original"
     End If
 
-    If str26Q4ReturnType <> "" And CheckTableExist(strTable26Q4) Then
+    If str26Q4ReturnType <> "" And CheckTableExist(strYearTable26Q) Then
       strSQL26Q = "Insert INTO [TDS_TDSTCSSummary_3CD]  (AssesseeNo,FY,SectionCode) " &
-        "Select Distinct AssesseeNo, @FY, SectionCode  From [" & strTable26Q4 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
+        "Select Distinct AssesseeNo, @FY, SectionCode  From " & strTable26Q4 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
         " And Isnull(UpdationMode,'') Not IN ('Delete') " &
        " Order By SectionCode"
 
@@ -251,9 +251,9 @@ Partial Public Class frmTDSReportFor3CD
       str27Q1ReturnType = "Original"
     End If
 
-    If str27Q1ReturnType <> "" And CheckTableExist(strTable27Q1) Then
+    If str27Q1ReturnType <> "" And CheckTableExist(strYearTable27Q) Then
       strSQL27Q = "Insert INTO [TDS_TDSTCSSummary_3CD]  (AssesseeNo,FY,SectionCode) " &
-        "Select Distinct AssesseeNo, @FY, SectionCode  From [" & strTable27Q1 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
+        "Select Distinct AssesseeNo, @FY, SectionCode  From " & strTable27Q1 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
         " And Isnull(UpdationMode,'') Not IN ('Delete') " &
        " Order By SectionCode"
 
@@ -275,9 +275,9 @@ Partial Public Class frmTDSReportFor3CD
       str27Q2ReturnType = "Original"
     End If
 
-    If str27Q2ReturnType <> "" And CheckTableExist(strTable27Q2) Then
+    If str27Q2ReturnType <> "" And CheckTableExist(strYearTable27Q) Then
       strSQL27Q = "Insert INTO [TDS_TDSTCSSummary_3CD]  (AssesseeNo,FY,SectionCode) " &
-        "Select Distinct AssesseeNo, @FY, SectionCode  From [" & strTable27Q2 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
+        "Select Distinct AssesseeNo, @FY, SectionCode  From " & strTable27Q2 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
         " And Isnull(UpdationMode,'') Not IN ('Delete') " &
        " Order By SectionCode"
 
@@ -299,9 +299,9 @@ Partial Public Class frmTDSReportFor3CD
       str27Q3ReturnType = "Original"
     End If
 
-    If str27Q3ReturnType <> "" And CheckTableExist(strTable27Q3) Then
+    If str27Q3ReturnType <> "" And CheckTableExist(strYearTable27Q) Then
       strSQL27Q = "Insert INTO [TDS_TDSTCSSummary_3CD]  (AssesseeNo,FY,SectionCode) " &
-        "Select Distinct AssesseeNo, @FY, SectionCode  From [" & strTable27Q3 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
+        "Select Distinct AssesseeNo, @FY, SectionCode  From " & strTable27Q3 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
         " And Isnull(UpdationMode,'') Not IN ('Delete') " &
        " Order By SectionCode"
 
@@ -323,9 +323,9 @@ Partial Public Class frmTDSReportFor3CD
       str27Q4ReturnType = "Original"
     End If
 
-    If str27Q4ReturnType <> "" And CheckTableExist(strTable27Q4) Then
+    If str27Q4ReturnType <> "" And CheckTableExist(strYearTable27Q) Then
       strSQL27Q = "Insert INTO [TDS_TDSTCSSummary_3CD]  (AssesseeNo,FY,SectionCode) " &
-        "Select Distinct AssesseeNo, @FY, SectionCode  From [" & strTable27Q4 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
+        "Select Distinct AssesseeNo, @FY, SectionCode  From " & strTable27Q4 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
         " And Isnull(UpdationMode,'') Not IN ('Delete') " &
        " Order By SectionCode"
 
@@ -347,11 +347,11 @@ Partial Public Class frmTDSReportFor3CD
       str27EQ1ReturnType = "Original"
     End If
 
-    If str27EQ1ReturnType <> "" And CheckTableExist(strTable27EQ1) Then
+    If str27EQ1ReturnType <> "" And CheckTableExist(strYearTable27EQ) Then
       ' 27EQ tables keep their codes in CollectionCode. These go into the same SectionCode column,
       ' so TCS codes and TDS sections share one list.
       strSQL27Q = "Insert INTO [TDS_TDSTCSSummary_3CD]  (AssesseeNo,FY,SectionCode) " &
-        "Select Distinct AssesseeNo, @FY, CollectionCode  From [" & strTable27EQ1 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
+        "Select Distinct AssesseeNo, @FY, CollectionCode  From " & strTable27EQ1 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
         " And Isnull(UpdationMode,'') Not IN ('Delete') " &
        " Order By CollectionCode"
 
@@ -373,9 +373,9 @@ Partial Public Class frmTDSReportFor3CD
       str27EQ2ReturnType = "Original"
     End If
 
-    If str27EQ2ReturnType <> "" And CheckTableExist(strTable27EQ2) Then
+    If str27EQ2ReturnType <> "" And CheckTableExist(strYearTable27EQ) Then
       strSQL27Q = "Insert INTO [TDS_TDSTCSSummary_3CD]  (AssesseeNo,FY,SectionCode) " &
-        "Select Distinct AssesseeNo, @FY, CollectionCode  From [" & strTable27EQ2 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
+        "Select Distinct AssesseeNo, @FY, CollectionCode  From " & strTable27EQ2 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
         " And Isnull(UpdationMode,'') Not IN ('Delete') " &
        " Order By CollectionCode"
 
@@ -397,9 +397,9 @@ Partial Public Class frmTDSReportFor3CD
       str27EQ3ReturnType = "Original"
     End If
 
-    If str27EQ3ReturnType <> "" And CheckTableExist(strTable27EQ3) Then
+    If str27EQ3ReturnType <> "" And CheckTableExist(strYearTable27EQ) Then
       strSQL27Q = "Insert INTO [TDS_TDSTCSSummary_3CD]  (AssesseeNo,FY,SectionCode) " &
-        "Select Distinct AssesseeNo, @FY, CollectionCode  From [" & strTable27EQ3 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
+        "Select Distinct AssesseeNo, @FY, CollectionCode  From " & strTable27EQ3 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
         " And Isnull(UpdationMode,'') Not IN ('Delete') " &
        " Order By CollectionCode"
 
@@ -421,9 +421,9 @@ Partial Public Class frmTDSReportFor3CD
       str27EQ4ReturnType = "Original"
     End If
 
-    If str27EQ4ReturnType <> "" And CheckTableExist(strTable27EQ4) Then
+    If str27EQ4ReturnType <> "" And CheckTableExist(strYearTable27EQ) Then
       strSQL27Q = "Insert INTO [TDS_TDSTCSSummary_3CD]  (AssesseeNo,FY,SectionCode) " &
-        "Select Distinct AssesseeNo, @FY, CollectionCode  From [" & strTable27EQ4 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
+        "Select Distinct AssesseeNo, @FY, CollectionCode  From " & strTable27EQ4 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" &
         " And Isnull(UpdationMode,'') Not IN ('Delete') " &
        " Order By CollectionCode"
 

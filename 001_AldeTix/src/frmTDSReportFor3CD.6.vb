@@ -27,11 +27,11 @@ Partial Public Class frmTDSReportFor3CD
         ' return type is empty. A quarter adds nothing unless both conditions hold.
         If lst24QSec.Contains(strSection.Trim) Then
             'For Q1
-            If str24Q1ReturnType <> "" And CheckTableExist(strTable24Q1) Then
+            If str24Q1ReturnType <> "" And CheckTableExist(strYearTable24Q) Then
                 'Get TotalAmtPaymentOrReceipt
-                z = "Select Isnull(Sum(AmountPaid),0) as TotalAmtPaymentOrReceipt From [" & strTable24Q1 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete')" & " And SectionCode = @SectionCode"
+                z = "Select Isnull(Sum(AmountPaid),0) as TotalAmtPaymentOrReceipt From " & strTable24Q1 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete')" & " And SectionCode = @SectionCode"
                 ' Table names cannot be passed as parameters, so the quarter's table name is
-                ' joined into the text inside brackets and only the values are parameters.
+                ' joined into the text (a subquery on the year table) and only the values are parameters.
                 ' UpdationMode goes through IsNull because a NULL compared with Not IN is unknown
                 ' and would drop the row. With it, a row with no mode counts and only rows marked
                 ' Delete are left out.
@@ -59,7 +59,7 @@ Partial Public Class frmTDSReportFor3CD
                 cn = Nothing
 
                 'Get TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4
-                z = "Select Isnull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From [" & strTable24Q1 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode" & " And Left(Reason,1) Not IN ('B','T','Y','S','Z','R') And Isnull(TotalTDSDeducted,0) > 0"
+                z = "Select Isnull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From " & strTable24Q1 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode" & " And Left(Reason,1) Not IN ('B','T','Y','S','Z','R') And Isnull(TotalTDSDeducted,0) > 0"
                 ' Column 4 takes only rows with tax actually deducted (TotalTDSDeducted above 0)
                 ' whose Reason does not start with B, T, Y, S, Z or R. An empty Reason gives an
                 ' empty first letter, which is not in the list, so that row counts. A NULL Reason
@@ -78,7 +78,7 @@ Partial Public Class frmTDSReportFor3CD
                 cn = Nothing
 
                 'Get TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5
-                z = "Select Isnull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From [" & strTable24Q1 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode" & " And Left(Reason,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTDSDeducted,0) > 0"
+                z = "Select Isnull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From " & strTable24Q1 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode" & " And Left(Reason,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTDSDeducted,0) > 0"
                 ' Column 5 uses the column 4 filter with A also excluded, and column 7 takes
                 ' exactly the A rows. Column 4 therefore always equals column 5 plus column 7. For
                 ' example, rows paying 1000 (tax 100, Reason empty), 400 (tax 8, Reason A) and 200
@@ -97,7 +97,7 @@ Partial Public Class frmTDSReportFor3CD
                 cn = Nothing
 
                 'Get AmtOfTaxDeductedOutOf6
-                z = "Select Isnull(Sum(TotalTDSDeducted),0) as AmtOfTaxDeductedOutOf6 From [" & strTable24Q1 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode" & " And Left(Reason,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTDSDeducted,0) > 0"
+                z = "Select Isnull(Sum(TotalTDSDeducted),0) as AmtOfTaxDeductedOutOf6 From " & strTable24Q1 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode" & " And Left(Reason,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTDSDeducted,0) > 0"
                 ' Same filter as column 5 but sums the tax instead of the amount, so column 6 is
                 ' the tax on exactly the column 5 rows. In the example it is 100.
                 DataGateway.CheckDatabaseConnection()
@@ -114,7 +114,7 @@ Partial Public Class frmTDSReportFor3CD
                 cn = Nothing
 
                 'Get TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7
-                z = "Select Isnull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From [" & strTable24Q1 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode" & " And Left(Reason,1) = 'A' And Isnull(TotalTDSDeducted,0) > 0"
+                z = "Select Isnull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From " & strTable24Q1 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode" & " And Left(Reason,1) = 'A' And Isnull(TotalTDSDeducted,0) > 0"
                 ' Only rows whose Reason starts with A and that have tax deducted. This is the
                 ' part of column 4 that column 5 leaves out.
                 DataGateway.CheckDatabaseConnection()
@@ -131,7 +131,7 @@ Partial Public Class frmTDSReportFor3CD
                 cn = Nothing
 
                 'Get AmtOfTaxDeductedOn8
-                z = "Select Isnull(Sum(TotalTDSDeducted),0) as AmtOfTaxDeductedOn8 From [" & strTable24Q1 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode" & " And Left(Reason,1) = 'A' And Isnull(TotalTDSDeducted,0) > 0"
+                z = "Select Isnull(Sum(TotalTDSDeducted),0) as AmtOfTaxDeductedOn8 From " & strTable24Q1 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode" & " And Left(Reason,1) = 'A' And Isnull(TotalTDSDeducted,0) > 0"
                 ' Tax on the same rows as column 7; 8 in the example. Columns 6 and 8 together
                 ' give the tax on all column 4 rows.
                 DataGateway.CheckDatabaseConnection()
@@ -148,7 +148,7 @@ Partial Public Class frmTDSReportFor3CD
                 cn = Nothing
 
                 'Get Deduct, Not Deposited, not Furnished Challan
-                z = "Select IsNull(Sum(TotalTDSDeducted),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From [" & strTable24Q1 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') And ChallanNo = 0" & " And SectionCode = @SectionCode" & " And Isnull(TotalTDSDeducted,0) > 0"
+                z = "Select IsNull(Sum(TotalTDSDeducted),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From " & strTable24Q1 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') And ChallanNo = 0" & " And SectionCode = @SectionCode" & " And Isnull(TotalTDSDeducted,0) > 0"
                 ' ChallanNo is compared without IsNull, so a row with a NULL challan number is not
                 ' counted here; only an explicit 0 is. There is no Reason filter, so a row whose
                 ' Reason starts with B or another letter excluded from columns 6 and 8 still
@@ -167,9 +167,9 @@ Partial Public Class frmTDSReportFor3CD
                 cn = Nothing
             End If
             'For Q2
-            If str24Q2ReturnType <> "" And CheckTableExist(strTable24Q2) Then
+            If str24Q2ReturnType <> "" And CheckTableExist(strYearTable24Q) Then
                 'Get TotalAmtPaymentOrReceipt
-                z = "Select IsNull(Sum(AmountPaid),0) as TotalAmtPaymentOrReceipt From [" & strTable24Q2 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode"
+                z = "Select IsNull(Sum(AmountPaid),0) as TotalAmtPaymentOrReceipt From " & strTable24Q2 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode"
                 ' The second quarter repeats the first quarter's seven queries against
                 ' strTable24Q2 with str24Q2ReturnType. Any change to a filter has to be made in
                 ' all four quarter blocks, or the yearly totals mix different rules.
@@ -187,7 +187,7 @@ Partial Public Class frmTDSReportFor3CD
                 cn = Nothing
 
                 'Get TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4
-                z = "Select IsNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From [" & strTable24Q2 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode" & " And Left(Reason,1) Not IN ('B','T','Y','S','Z','R') And Isnull(TotalTDSDeducted,0) > 0"
+                z = "Select IsNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From " & strTable24Q2 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode" & " And Left(Reason,1) Not IN ('B','T','Y','S','Z','R') And Isnull(TotalTDSDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cn = New SqlCommand(z, cnTPTDS)
                 cn.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -202,7 +202,7 @@ Partial Public Class frmTDSReportFor3CD
                 cn = Nothing
 
                 'Get TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5
-                z = "Select IsNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From [" & strTable24Q2 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode" & " And Left(Reason,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTDSDeducted,0) > 0"
+                z = "Select IsNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From " & strTable24Q2 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode" & " And Left(Reason,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTDSDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cn = New SqlCommand(z, cnTPTDS)
                 cn.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -217,7 +217,7 @@ Partial Public Class frmTDSReportFor3CD
                 cn = Nothing
 
                 'Get AmtOfTaxDeductedOutOf6
-                z = "Select IsNull(Sum(TotalTDSDeducted),0) as AmtOfTaxDeductedOutOf6 From [" & strTable24Q2 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode" & " And Left(Reason,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTDSDeducted,0) > 0"
+                z = "Select IsNull(Sum(TotalTDSDeducted),0) as AmtOfTaxDeductedOutOf6 From " & strTable24Q2 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode" & " And Left(Reason,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTDSDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cn = New SqlCommand(z, cnTPTDS)
                 cn.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -232,7 +232,7 @@ Partial Public Class frmTDSReportFor3CD
                 cn = Nothing
 
                 'Get TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7
-                z = "Select IsNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From [" & strTable24Q2 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode" & " And Left(Reason,1) = 'A' And Isnull(TotalTDSDeducted,0) > 0"
+                z = "Select IsNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From " & strTable24Q2 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode" & " And Left(Reason,1) = 'A' And Isnull(TotalTDSDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cn = New SqlCommand(z, cnTPTDS)
                 cn.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -247,7 +247,7 @@ Partial Public Class frmTDSReportFor3CD
                 cn = Nothing
 
                 'Get AmtOfTaxDeductedOn8
-                z = "Select IsNull(Sum(TotalTDSDeducted),0) as AmtOfTaxDeductedOn8 From [" & strTable24Q2 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode" & " And Left(Reason,1) = 'A' And Isnull(TotalTDSDeducted,0) > 0"
+                z = "Select IsNull(Sum(TotalTDSDeducted),0) as AmtOfTaxDeductedOn8 From " & strTable24Q2 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode" & " And Left(Reason,1) = 'A' And Isnull(TotalTDSDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cn = New SqlCommand(z, cnTPTDS)
                 cn.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -262,7 +262,7 @@ Partial Public Class frmTDSReportFor3CD
                 cn = Nothing
 
                 'Get Deduct, Not Deposited, not Furnished Challan
-                z = "Select IsNull(Sum(TotalTDSDeducted),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From [" & strTable24Q2 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') And ChallanNo = 0" & " And SectionCode = @SectionCode" & " And Isnull(TotalTDSDeducted,0) > 0"
+                z = "Select IsNull(Sum(TotalTDSDeducted),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From " & strTable24Q2 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') And ChallanNo = 0" & " And SectionCode = @SectionCode" & " And Isnull(TotalTDSDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cn = New SqlCommand(z, cnTPTDS)
                 cn.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -277,9 +277,9 @@ Partial Public Class frmTDSReportFor3CD
                 cn = Nothing
             End If
             'For Q3
-            If str24Q3ReturnType <> "" And CheckTableExist(strTable24Q3) Then
+            If str24Q3ReturnType <> "" And CheckTableExist(strYearTable24Q) Then
                 'Get TotalAmtPaymentOrReceipt
-                z = "Select IsNull(Sum(AmountPaid),0) as TotalAmtPaymentOrReceipt From [" & strTable24Q3 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode"
+                z = "Select IsNull(Sum(AmountPaid),0) as TotalAmtPaymentOrReceipt From " & strTable24Q3 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode"
                 ' The third quarter repeats the same seven queries against strTable24Q3 with
                 ' str24Q3ReturnType, and adds into the same running totals.
                 DataGateway.CheckDatabaseConnection()
@@ -296,7 +296,7 @@ Partial Public Class frmTDSReportFor3CD
                 cn = Nothing
 
                 'Get TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4
-                z = "Select IsNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From [" & strTable24Q3 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode" & " And Left(Reason,1) Not IN ('B','T','Y','S','Z','R') And Isnull(TotalTDSDeducted,0) > 0"
+                z = "Select IsNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From " & strTable24Q3 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode" & " And Left(Reason,1) Not IN ('B','T','Y','S','Z','R') And Isnull(TotalTDSDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cn = New SqlCommand(z, cnTPTDS)
                 cn.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -311,7 +311,7 @@ Partial Public Class frmTDSReportFor3CD
                 cn = Nothing
 
                 'Get TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5
-                z = "Select IsNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From [" & strTable24Q3 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode" & " And Left(Reason,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTDSDeducted,0) > 0"
+                z = "Select IsNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From " & strTable24Q3 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode" & " And Left(Reason,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTDSDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cn = New SqlCommand(z, cnTPTDS)
                 cn.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -326,7 +326,7 @@ Partial Public Class frmTDSReportFor3CD
                 cn = Nothing
 
                 'Get AmtOfTaxDeductedOutOf6
-                z = "Select IsNull(Sum(TotalTDSDeducted),0) as AmtOfTaxDeductedOutOf6 From [" & strTable24Q3 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode" & " And Left(Reason,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTDSDeducted,0) > 0"
+                z = "Select IsNull(Sum(TotalTDSDeducted),0) as AmtOfTaxDeductedOutOf6 From " & strTable24Q3 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode" & " And Left(Reason,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTDSDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cn = New SqlCommand(z, cnTPTDS)
                 cn.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -341,7 +341,7 @@ Partial Public Class frmTDSReportFor3CD
                 cn = Nothing
 
                 'Get TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7
-                z = "Select IsNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From [" & strTable24Q3 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode" & " And Left(Reason,1) = 'A' And Isnull(TotalTDSDeducted,0) > 0"
+                z = "Select IsNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From " & strTable24Q3 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode" & " And Left(Reason,1) = 'A' And Isnull(TotalTDSDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cn = New SqlCommand(z, cnTPTDS)
                 cn.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -356,7 +356,7 @@ Partial Public Class frmTDSReportFor3CD
                 cn = Nothing
 
                 'Get AmtOfTaxDeductedOn8
-                z = "Select IsNull(Sum(TotalTDSDeducted),0) as AmtOfTaxDeductedOn8 From [" & strTable24Q3 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode" & " And Left(Reason,1) = 'A' And Isnull(TotalTDSDeducted,0) > 0"
+                z = "Select IsNull(Sum(TotalTDSDeducted),0) as AmtOfTaxDeductedOn8 From " & strTable24Q3 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode" & " And Left(Reason,1) = 'A' And Isnull(TotalTDSDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cn = New SqlCommand(z, cnTPTDS)
                 cn.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -371,7 +371,7 @@ Partial Public Class frmTDSReportFor3CD
                 cn = Nothing
 
                 'Get Deduct, Not Deposited, not Furnished Challan
-                z = "Select IsNull(Sum(TotalTDSDeducted),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From [" & strTable24Q3 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') And ChallanNo = 0" & " And SectionCode = @SectionCode" & " And Isnull(TotalTDSDeducted,0) > 0"
+                z = "Select IsNull(Sum(TotalTDSDeducted),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From " & strTable24Q3 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') And ChallanNo = 0" & " And SectionCode = @SectionCode" & " And Isnull(TotalTDSDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cn = New SqlCommand(z, cnTPTDS)
                 cn.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -386,9 +386,9 @@ Partial Public Class frmTDSReportFor3CD
                 cn = Nothing
             End If
             'For Q4
-            If str24Q4ReturnType <> "" And CheckTableExist(strTable24Q4) Then
+            If str24Q4ReturnType <> "" And CheckTableExist(strYearTable24Q) Then
                 'Get TotalAmtPaymentOrReceipt
-                z = "Select IsNull(Sum(AmountPaid),0) as TotalAmtPaymentOrReceipt From [" & strTable24Q4 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode"
+                z = "Select IsNull(Sum(AmountPaid),0) as TotalAmtPaymentOrReceipt From " & strTable24Q4 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode"
                 ' The fourth quarter repeats the same seven queries against strTable24Q4 with
                 ' str24Q4ReturnType. After this block each total holds the sum over every quarter
                 ' that passed its test.
@@ -406,7 +406,7 @@ Partial Public Class frmTDSReportFor3CD
                 cn = Nothing
 
                 'Get TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4
-                z = "Select IsNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From [" & strTable24Q4 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode" & " And Left(Reason,1) Not IN ('B','T','Y','S','Z','R') And Isnull(TotalTDSDeducted,0) > 0"
+                z = "Select IsNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From " & strTable24Q4 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode" & " And Left(Reason,1) Not IN ('B','T','Y','S','Z','R') And Isnull(TotalTDSDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cn = New SqlCommand(z, cnTPTDS)
                 cn.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -421,7 +421,7 @@ Partial Public Class frmTDSReportFor3CD
                 cn = Nothing
 
                 'Get TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5
-                z = "Select IsNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From [" & strTable24Q4 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode" & " And Left(Reason,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTDSDeducted,0) > 0"
+                z = "Select IsNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From " & strTable24Q4 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode" & " And Left(Reason,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTDSDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cn = New SqlCommand(z, cnTPTDS)
                 cn.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -436,7 +436,7 @@ Partial Public Class frmTDSReportFor3CD
                 cn = Nothing
 
                 'Get AmtOfTaxDeductedOutOf6
-                z = "Select IsNull(Sum(TotalTDSDeducted),0) as AmtOfTaxDeductedOutOf6 From [" & strTable24Q4 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode" & " And Left(Reason,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTDSDeducted,0) > 0"
+                z = "Select IsNull(Sum(TotalTDSDeducted),0) as AmtOfTaxDeductedOutOf6 From " & strTable24Q4 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode" & " And Left(Reason,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTDSDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cn = New SqlCommand(z, cnTPTDS)
                 cn.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -451,7 +451,7 @@ Partial Public Class frmTDSReportFor3CD
                 cn = Nothing
 
                 'Get TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7
-                z = "Select IsNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From [" & strTable24Q4 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode" & " And Left(Reason,1) = 'A' And Isnull(TotalTDSDeducted,0) > 0"
+                z = "Select IsNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From " & strTable24Q4 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode" & " And Left(Reason,1) = 'A' And Isnull(TotalTDSDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cn = New SqlCommand(z, cnTPTDS)
                 cn.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -466,7 +466,7 @@ Partial Public Class frmTDSReportFor3CD
                 cn = Nothing
 
                 'Get AmtOfTaxDeductedOn8
-                z = "Select IsNull(Sum(TotalTDSDeducted),0) as AmtOfTaxDeductedOn8 From [" & strTable24Q4 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode" & " And Left(Reason,1) = 'A' And Isnull(TotalTDSDeducted,0) > 0"
+                z = "Select IsNull(Sum(TotalTDSDeducted),0) as AmtOfTaxDeductedOn8 From " & strTable24Q4 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode = @SectionCode" & " And Left(Reason,1) = 'A' And Isnull(TotalTDSDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cn = New SqlCommand(z, cnTPTDS)
                 cn.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -481,7 +481,7 @@ Partial Public Class frmTDSReportFor3CD
                 cn = Nothing
 
                 'Get Deduct, Not Deposited, not Furnished Challan
-                z = "Select IsNull(Sum(TotalTDSDeducted),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From [" & strTable24Q4 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') And ChallanNo = 0" & " And SectionCode = @SectionCode" & " And Isnull(TotalTDSDeducted,0) > 0"
+                z = "Select IsNull(Sum(TotalTDSDeducted),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From " & strTable24Q4 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') And ChallanNo = 0" & " And SectionCode = @SectionCode" & " And Isnull(TotalTDSDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cn = New SqlCommand(z, cnTPTDS)
                 cn.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)

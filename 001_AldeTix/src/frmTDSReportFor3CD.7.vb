@@ -35,14 +35,14 @@ Partial Public Class frmTDSReportFor3CD
             ' A quarter is read only if its return type is set and its table exists, so a quarter
             ' not yet prepared adds zero instead of failing. Because And does not short-circuit,
             ' CheckTableExist is still called when the return type is blank.
-            If str26Q1ReturnType <> "" And CheckTableExist(strTable26Q1) = True Then
+            If str26Q1ReturnType <> "" And CheckTableExist(strYearTable26Q) = True Then
 
                 ' This first total has no ReasonForNonDed or TotalTaxDeducted filter, so it counts
                 ' every row not marked 'Delete', including rows where nothing was deducted. The
                 ' IsNull on UpdationMode matters: without it a NULL mode would make NOT IN unknown
                 ' and drop the row. A table name cannot be a SQL parameter, so it is joined into
-                ' the text in brackets while the values go in as parameters.
-                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt From [" & strTable26Q1 + "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'"
+                ' the text (the quarter's subquery) while the values go in as parameters.
+                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt From " & strTable26Q1 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 ' The assessee number is read from the label for every query, so the label must
@@ -65,7 +65,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Total Amt On Which Tax Required To Be Deducted Out Of 4
-                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From [" & strTable26Q1 + "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From " & strTable26Q1 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 ' The query above drops rows whose reason code starts with B, T, Y, S, Z or R, but
                 ' keeps 'A' rows, and it needs TotalTaxDeducted above zero. A NULL ReasonForNonDed
                 ' makes Left return NULL, so NOT IN yields unknown and the row is left out. An
@@ -83,7 +83,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Total Amt On Which Tax Deducted At Specified Rate Out Of 5
-                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From [" & strTable26Q1 + "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From " & strTable26Q1 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 ' The query above excludes 'A' in place of 'B'. So 'A' rows go only to columns 7
                 ' and 8, while 'B' rows with tax deducted are counted here but not in column 4.
                 Call CheckDatabaseConnection()
@@ -100,7 +100,7 @@ Partial Public Class frmTDSReportFor3CD
 
 
                 'Amount Of Tax Deducted Out Of 6
-                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOutOf6 From [" & strTable26Q1 + "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOutOf6 From " & strTable26Q1 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 ' The query above uses exactly the filter of column 5 but sums TotalTaxDeducted
                 ' instead of AmountOfPayment. Keep the two filters identical, or the tax will not
                 ' match the amount it was deducted on.
@@ -117,7 +117,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Total Amt On Which Tax Deducted Less Than Specified Rate Out Of 7
-                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From [" & strTable26Q1 + "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From " & strTable26Q1 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
                 ' Columns 7 and 8 take only rows whose reason code starts with 'A'. A NULL reason
                 ' never equals 'A', so such rows fall outside columns 4 through 8 alike and appear
                 ' only in the first total and the not-deposited total.
@@ -134,7 +134,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Amount Of Tax Deducted On 8
-                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOn8 From [" & strTable26Q1 + "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOn8 From " & strTable26Q1 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
                 ' Column 8 shares column 7's filter and sums the tax on those rows.
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
@@ -149,7 +149,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Amount Of Tax Deduction Not Deposited To Central Govt Out Of 6 And 8
-                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From [" & strTable26Q1 + "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') And ChallanRowNo = 0" & " And SectionCode Like @SectionCode + '%'" & " And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From " & strTable26Q1 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') And ChallanRowNo = 0" & " And SectionCode Like @SectionCode + '%'" & " And Isnull(TotalTaxDeducted,0) > 0"
                 ' The query above ignores the reason code and counts rows with tax deducted whose
                 ' ChallanRowNo is 0. A NULL ChallanRowNo does not equal 0, so such rows are not
                 ' counted. Example: rows with tax 500 and 300 and ChallanRowNo 0, plus one with
@@ -170,9 +170,9 @@ Partial Public Class frmTDSReportFor3CD
             ' Quarters 2 to 4 repeat the quarter 1 queries against their own table and return
             ' type. A change to any filter must be made in all four blocks, or the yearly totals
             ' mix rules.
-            If str26Q2ReturnType <> "" And CheckTableExist(strTable26Q2) = True Then
+            If str26Q2ReturnType <> "" And CheckTableExist(strYearTable26Q) = True Then
 
-                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt From [" & strTable26Q2 + "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'"
+                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt From " & strTable26Q2 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -186,7 +186,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Total Amt On Which Tax Required To Be Deducted Out Of 4
-                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From [" & strTable26Q2 + "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From " & strTable26Q2 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -200,7 +200,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Total Amt On Which Tax Deducted At Specified Rate Out Of 5
-                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From [" & strTable26Q2 + "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From " & strTable26Q2 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -215,7 +215,7 @@ Partial Public Class frmTDSReportFor3CD
 
 
                 'Amount Of Tax Deducted Out Of 6
-                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOutOf6 From [" & strTable26Q2 + "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOutOf6 From " & strTable26Q2 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -229,7 +229,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Total Amt On Which Tax Deducted Less Than Specified Rate Out Of 7
-                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From [" & strTable26Q2 + "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From " & strTable26Q2 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -243,7 +243,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Amount Of Tax Deducted On 8
-                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOn8 From [" & strTable26Q2 + "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOn8 From " & strTable26Q2 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -257,7 +257,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Amount Of Tax Deduction Not Deposited To Central Govt Out Of 6 And 8
-                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From [" & strTable26Q2 + "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') And ChallanRowNo = 0" & " And SectionCode Like @SectionCode + '%'" & " And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From " & strTable26Q2 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') And ChallanRowNo = 0" & " And SectionCode Like @SectionCode + '%'" & " And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -271,9 +271,9 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
             End If
 
-            If str26Q3ReturnType <> "" And CheckTableExist(strTable26Q3) = True Then
+            If str26Q3ReturnType <> "" And CheckTableExist(strYearTable26Q) = True Then
 
-                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt From [" & strTable26Q3 + "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'"
+                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt From " & strTable26Q3 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -287,7 +287,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Total Amt On Which Tax Required To Be Deducted Out Of 4
-                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From [" & strTable26Q3 + "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From " & strTable26Q3 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -301,7 +301,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Total Amt On Which Tax Deducted At Specified Rate Out Of 5
-                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From [" & strTable26Q3 + "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From " & strTable26Q3 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -316,7 +316,7 @@ Partial Public Class frmTDSReportFor3CD
 
 
                 'Amount Of Tax Deducted Out Of 6
-                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOutOf6 From [" & strTable26Q3 + "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOutOf6 From " & strTable26Q3 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -330,7 +330,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Total Amt On Which Tax Deducted Less Than Specified Rate Out Of 7
-                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From [" & strTable26Q3 + "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From " & strTable26Q3 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -344,7 +344,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Amount Of Tax Deducted On 8
-                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOn8 From [" & strTable26Q3 + "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOn8 From " & strTable26Q3 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -358,7 +358,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Amount Of Tax Deduction Not Deposited To Central Govt Out Of 6 And 8
-                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From [" & strTable26Q3 + "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') And ChallanRowNo = 0" & " And SectionCode Like @SectionCode + '%'" & " And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From " & strTable26Q3 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') And ChallanRowNo = 0" & " And SectionCode Like @SectionCode + '%'" & " And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -372,9 +372,9 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
             End If
 
-            If str26Q4ReturnType <> "" And CheckTableExist(strTable26Q4) = True Then
+            If str26Q4ReturnType <> "" And CheckTableExist(strYearTable26Q) = True Then
 
-                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt From [" & strTable26Q4 + "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'"
+                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt From " & strTable26Q4 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -388,7 +388,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Total Amt On Which Tax Required To Be Deducted Out Of 4
-                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From [" & strTable26Q4 + "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete')" & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From " & strTable26Q4 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete')" & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -402,7 +402,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Total Amt On Which Tax Deducted At Specified Rate Out Of 5
-                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From [" & strTable26Q4 + "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From " & strTable26Q4 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -417,7 +417,7 @@ Partial Public Class frmTDSReportFor3CD
 
 
                 'Amount Of Tax Deducted Out Of 6
-                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOutOf6 From [" & strTable26Q4 + "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOutOf6 From " & strTable26Q4 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -431,7 +431,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Total Amt On Which Tax Deducted Less Than Specified Rate Out Of 7
-                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From [" & strTable26Q4 + "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From " & strTable26Q4 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -445,7 +445,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Amount Of Tax Deducted On 8
-                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOn8 From [" & strTable26Q4 + "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOn8 From " & strTable26Q4 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -459,7 +459,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Amount Of Tax Deduction Not Deposited To Central Govt Out Of 6 And 8
-                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From [" & strTable26Q4 + "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') And ChallanRowNo = 0" & " And SectionCode Like @SectionCode + '%'" & " And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From " & strTable26Q4 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') And ChallanRowNo = 0" & " And SectionCode Like @SectionCode + '%'" & " And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)

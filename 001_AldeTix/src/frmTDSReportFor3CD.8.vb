@@ -39,14 +39,14 @@ Partial Public Class frmTDSReportFor3CD
             ' The quarter-1 block. The blocks for quarters 2 to 4 repeat it except for the table
             ' and return type, so any change to a query must be made in all four. VB's And does
             ' not short-circuit, so CheckTableExist runs even when the return type is empty.
-            If str27Q1ReturnType <> "" And CheckTableExist(strTable27Q1) Then
+            If str27Q1ReturnType <> "" And CheckTableExist(strYearTable27Q) Then
 
-                ' The table name cannot be a SQL parameter, so it is joined into the text inside
-                ' brackets. Isnull(UpdationMode,'') is needed because NULL Not IN ('Delete') is
+                ' The table name cannot be a SQL parameter, so it is joined into the text (the
+                ' quarter's subquery). Isnull(UpdationMode,'') is needed because NULL Not IN ('Delete') is
                 ' unknown, and that would drop rows that have no mode. This total applies no
                 ' reason-code or deducted-tax filter, so it counts every payment row of the
                 ' section.
-                strSQLQuery = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt From [" & strTable27Q1 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections"
+                strSQLQuery = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt From " & strTable27Q1 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections"
                 DataGateway.CheckDatabaseConnection()
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -69,7 +69,7 @@ Partial Public Class frmTDSReportFor3CD
                 ' Column 4 leaves out rows whose reason starts with B, T, Y, S, Z or R, and rows
                 ' with no positive deduction. A NULL ReasonForNonDed makes Left return NULL and
                 ' the Not IN test unknown, so such rows are left out of columns 4 to 8 as well.
-                strSQLQuery = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From [" & strTable27Q1 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections" & " And Left(ReasonForNonDed,1) Not IN ('B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQuery = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From " & strTable27Q1 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections" & " And Left(ReasonForNonDed,1) Not IN ('B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -86,7 +86,7 @@ Partial Public Class frmTDSReportFor3CD
                 ' Example: an A row paying 1000 with 20 deducted adds 1000 to columns 4 and 7 and
                 ' 20 to column 8. A B row paying 500 with 50 deducted adds 500 to column 5 and 50
                 ' to column 6, and nothing to column 4.
-                strSQLQuery = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From [" & strTable27Q1 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQuery = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From " & strTable27Q1 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -102,7 +102,7 @@ Partial Public Class frmTDSReportFor3CD
                 ' The filter must stay identical to column 5's, so that column 6 is the tax on
                 ' exactly the payments summed there. This one sums TotalTaxDeducted, not
                 ' AmountOfPayment.
-                strSQLQuery = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOutOf6 From [" & strTable27Q1 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQuery = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOutOf6 From " & strTable27Q1 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -117,7 +117,7 @@ Partial Public Class frmTDSReportFor3CD
 
                 ' Column 7 takes only reason 'A' rows, the lower-rate set left out of columns 5
                 ' and 6.
-                strSQLQuery = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From [" & strTable27Q1 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQuery = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From " & strTable27Q1 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -131,7 +131,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdChild = Nothing
 
                 ' Same filter as column 7, so column 8 is the tax on the payments counted there.
-                strSQLQuery = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOn8 From [" & strTable27Q1 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQuery = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOn8 From " & strTable27Q1 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -147,7 +147,7 @@ Partial Public Class frmTDSReportFor3CD
                 ' No reason-code filter here, so undeposited tax from rows outside columns 6 and 8
                 ' is counted too. ChallanRowNo = 0 marks a row not linked to a challan. A NULL
                 ' ChallanRowNo fails the test and is not counted.
-                strSQLQuery = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From [" & strTable27Q1 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') And ChallanRowNo = 0" & " And SectionCode Like @Sections" & " And Isnull(TotalTaxDeducted,0) > 0" 'if ChallanRowNo > 0 then tax deposited to central govt
+                strSQLQuery = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From " & strTable27Q1 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') And ChallanRowNo = 0" & " And SectionCode Like @Sections" & " And Isnull(TotalTaxDeducted,0) > 0" 'if ChallanRowNo > 0 then tax deposited to central govt
                 DataGateway.CheckDatabaseConnection()
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -163,9 +163,9 @@ Partial Public Class frmTDSReportFor3CD
             End If
             ' Quarter 2, the same seven totals as quarter 1, read from strTable27Q2 with
             ' str27Q2ReturnType.
-            If str27Q2ReturnType <> "" And CheckTableExist(strTable27Q2) Then
+            If str27Q2ReturnType <> "" And CheckTableExist(strYearTable27Q) Then
 
-                strSQLQuery = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt From [" & strTable27Q2 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections"
+                strSQLQuery = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt From " & strTable27Q2 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections"
                 DataGateway.CheckDatabaseConnection()
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -178,7 +178,7 @@ Partial Public Class frmTDSReportFor3CD
                 rdoChild.Close()
                 cmdChild = Nothing
 
-                strSQLQuery = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From [" & strTable27Q2 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections" & " And Left(ReasonForNonDed,1) Not IN ('B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQuery = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From " & strTable27Q2 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections" & " And Left(ReasonForNonDed,1) Not IN ('B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -191,7 +191,7 @@ Partial Public Class frmTDSReportFor3CD
                 rdoChild.Close()
                 cmdChild = Nothing
 
-                strSQLQuery = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From [" & strTable27Q2 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQuery = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From " & strTable27Q2 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -204,7 +204,7 @@ Partial Public Class frmTDSReportFor3CD
                 rdoChild.Close()
                 cmdChild = Nothing
 
-                strSQLQuery = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOutOf6 From [" & strTable27Q2 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQuery = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOutOf6 From " & strTable27Q2 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -217,7 +217,7 @@ Partial Public Class frmTDSReportFor3CD
                 rdoChild.Close()
                 cmdChild = Nothing
 
-                strSQLQuery = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From [" & strTable27Q2 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQuery = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From " & strTable27Q2 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -230,7 +230,7 @@ Partial Public Class frmTDSReportFor3CD
                 rdoChild.Close()
                 cmdChild = Nothing
 
-                strSQLQuery = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOn8 From [" & strTable27Q2 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQuery = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOn8 From " & strTable27Q2 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -243,7 +243,7 @@ Partial Public Class frmTDSReportFor3CD
                 rdoChild.Close()
                 cmdChild = Nothing
 
-                strSQLQuery = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From [" & strTable27Q2 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') And ChallanRowNo = 0" & " And SectionCode Like @Sections" & " And Isnull(TotalTaxDeducted,0) > 0" 'if ChallanRowNo > 0 then tax deposited to central govt
+                strSQLQuery = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From " & strTable27Q2 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') And ChallanRowNo = 0" & " And SectionCode Like @Sections" & " And Isnull(TotalTaxDeducted,0) > 0" 'if ChallanRowNo > 0 then tax deposited to central govt
                 DataGateway.CheckDatabaseConnection()
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -258,9 +258,9 @@ Partial Public Class frmTDSReportFor3CD
 
             End If
             ' Quarter 3, the same seven totals, read from strTable27Q3 with str27Q3ReturnType.
-            If str27Q3ReturnType <> "" And CheckTableExist(strTable27Q3) Then
+            If str27Q3ReturnType <> "" And CheckTableExist(strYearTable27Q) Then
 
-                strSQLQuery = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt From [" & strTable27Q3 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections"
+                strSQLQuery = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt From " & strTable27Q3 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections"
                 DataGateway.CheckDatabaseConnection()
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -273,7 +273,7 @@ Partial Public Class frmTDSReportFor3CD
                 rdoChild.Close()
                 cmdChild = Nothing
 
-                strSQLQuery = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From [" & strTable27Q3 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections" & " And Left(ReasonForNonDed,1) Not IN ('B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQuery = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From " & strTable27Q3 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections" & " And Left(ReasonForNonDed,1) Not IN ('B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -286,7 +286,7 @@ Partial Public Class frmTDSReportFor3CD
                 rdoChild.Close()
                 cmdChild = Nothing
 
-                strSQLQuery = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From [" & strTable27Q3 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQuery = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From " & strTable27Q3 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -299,7 +299,7 @@ Partial Public Class frmTDSReportFor3CD
                 rdoChild.Close()
                 cmdChild = Nothing
 
-                strSQLQuery = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOutOf6 From [" & strTable27Q3 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQuery = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOutOf6 From " & strTable27Q3 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -312,7 +312,7 @@ Partial Public Class frmTDSReportFor3CD
                 rdoChild.Close()
                 cmdChild = Nothing
 
-                strSQLQuery = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From [" & strTable27Q3 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQuery = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From " & strTable27Q3 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -325,7 +325,7 @@ Partial Public Class frmTDSReportFor3CD
                 rdoChild.Close()
                 cmdChild = Nothing
 
-                strSQLQuery = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOn8 From [" & strTable27Q3 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQuery = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOn8 From " & strTable27Q3 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -338,7 +338,7 @@ Partial Public Class frmTDSReportFor3CD
                 rdoChild.Close()
                 cmdChild = Nothing
 
-                strSQLQuery = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From [" & strTable27Q3 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') And ChallanRowNo = 0" & " And SectionCode Like @Sections" & " And Isnull(TotalTaxDeducted,0) > 0" 'if ChallanRowNo > 0 then tax deposited to central govt
+                strSQLQuery = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From " & strTable27Q3 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') And ChallanRowNo = 0" & " And SectionCode Like @Sections" & " And Isnull(TotalTaxDeducted,0) > 0" 'if ChallanRowNo > 0 then tax deposited to central govt
                 DataGateway.CheckDatabaseConnection()
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -353,9 +353,9 @@ Partial Public Class frmTDSReportFor3CD
 
             End If
             ' Quarter 4, the same seven totals, read from strTable27Q4 with str27Q4ReturnType.
-            If str27Q4ReturnType <> "" And CheckTableExist(strTable27Q4) Then
+            If str27Q4ReturnType <> "" And CheckTableExist(strYearTable27Q) Then
 
-                strSQLQuery = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt From [" & strTable27Q4 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections"
+                strSQLQuery = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt From " & strTable27Q4 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections"
                 DataGateway.CheckDatabaseConnection()
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -368,7 +368,7 @@ Partial Public Class frmTDSReportFor3CD
                 rdoChild.Close()
                 cmdChild = Nothing
 
-                strSQLQuery = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From [" & strTable27Q4 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections" & " And Left(ReasonForNonDed,1) Not IN ('B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQuery = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From " & strTable27Q4 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections" & " And Left(ReasonForNonDed,1) Not IN ('B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -381,7 +381,7 @@ Partial Public Class frmTDSReportFor3CD
                 rdoChild.Close()
                 cmdChild = Nothing
 
-                strSQLQuery = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From [" & strTable27Q4 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQuery = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From " & strTable27Q4 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -394,7 +394,7 @@ Partial Public Class frmTDSReportFor3CD
                 rdoChild.Close()
                 cmdChild = Nothing
 
-                strSQLQuery = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOutOf6 From [" & strTable27Q4 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQuery = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOutOf6 From " & strTable27Q4 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -407,7 +407,7 @@ Partial Public Class frmTDSReportFor3CD
                 rdoChild.Close()
                 cmdChild = Nothing
 
-                strSQLQuery = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From [" & strTable27Q4 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQuery = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From " & strTable27Q4 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -420,7 +420,7 @@ Partial Public Class frmTDSReportFor3CD
                 rdoChild.Close()
                 cmdChild = Nothing
 
-                strSQLQuery = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOn8 From [" & strTable27Q4 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQuery = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOn8 From " & strTable27Q4 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @Sections" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
                 DataGateway.CheckDatabaseConnection()
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -433,7 +433,7 @@ Partial Public Class frmTDSReportFor3CD
                 rdoChild.Close()
                 cmdChild = Nothing
 
-                strSQLQuery = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From [" & strTable27Q4 & "] Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') And ChallanRowNo = 0" & " And SectionCode Like @Sections" & " And Isnull(TotalTaxDeducted,0) > 0" 'if ChallanRowNo > 0 then tax deposited to central govt
+                strSQLQuery = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From " & strTable27Q4 & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') And ChallanRowNo = 0" & " And SectionCode Like @Sections" & " And Isnull(TotalTaxDeducted,0) > 0" 'if ChallanRowNo > 0 then tax deposited to central govt
                 DataGateway.CheckDatabaseConnection()
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)

@@ -43,14 +43,14 @@ Partial Public Class frmTDSReportFor3CD
             ' empty. A quarter is read only when both conditions hold. The four quarter blocks
             ' differ only in table and return type, so a change to one column's filter must be
             ' made in all four.
-            If str27EQ1ReturnType <> "" And CheckTableExist(strTable27EQ1) = True Then
+            If str27EQ1ReturnType <> "" And CheckTableExist(strYearTable27EQ) = True Then
 
                 '============== Col 5 ============
-                strSQL = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt From [" & strTable27EQ1 & "] Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'"
+                strSQL = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt From " & strTable27EQ1 & " Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'"
                 ' Col 5 sums every non-deleted row for the code, whatever its reason code or tax
                 ' collected, so it is the widest total. IsNull(UpdationMode,'') keeps rows whose
                 ' mode is NULL; without it NOT IN would be unknown for them and drop them. The
-                ' table name is spliced in with brackets because an identifier cannot be passed as
+                ' quarter's subquery is spliced in as text because an identifier cannot be passed as
                 ' a parameter.
                 Call DataGateway.CheckDatabaseConnection()
                 cmd = New SqlClient.SqlCommand(strSQL, cnTPTDS)
@@ -72,7 +72,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmd = Nothing
 
                 '============== Col 3.2 =============
-                strSQL = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From [" & strTable27EQ1 & "] Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('B','T','Y','S','Z','R') And Isnull(TotalTaxCollected,0) > 0"
+                strSQL = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From " & strTable27EQ1 & " Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('B','T','Y','S','Z','R') And Isnull(TotalTaxCollected,0) > 0"
                 ' Col 3.2 keeps rows with tax collected above zero whose reason code does not
                 ' start with B, T, Y, S, Z or R. Rows coded 'A' and rows with a blank code are
                 ' included. A NULL ReasonForNonDed makes Left() NULL and the NOT IN test unknown.
@@ -91,7 +91,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmd = Nothing
 
                 '============== Col 3.3 ============= ' 3.ii.c.
-                strSQL = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From [" & strTable27EQ1 & "] Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxCollected,0) > 0"
+                strSQL = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From " & strTable27EQ1 & " Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxCollected,0) > 0"
                 ' Col 3.3 uses the same filter but also excludes 'A', so it equals 3.2 minus the
                 ' 'A' rows summed in 3.5. Example: an 'A' row of 1000 and a blank-code row of 500
                 ' give 3.2 = 1500, 3.3 = 500 and 3.5 = 1000.
@@ -108,7 +108,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmd = Nothing
 
                 '============== Col 3.4 ============= ' 3.ii.d.
-                strSQL = "Select IsNull(Sum(TotalTaxCollected),0) as AmtOfTaxDeductedOutOf6 From [" & strTable27EQ1 & "] Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxCollected,0) > 0"
+                strSQL = "Select IsNull(Sum(TotalTaxCollected),0) as AmtOfTaxDeductedOutOf6 From " & strTable27EQ1 & " Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxCollected,0) > 0"
                 ' Col 3.4 sums the tax collected, not the payment, over exactly the rows of 3.3,
                 ' so the amount and its tax stay paired. Change both filters together.
                 Call DataGateway.CheckDatabaseConnection()
@@ -124,7 +124,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmd = Nothing
 
                 '============== Col 3.5 ============= ' 3.ii.e.
-                strSQL = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From [" & strTable27EQ1 & "] Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxCollected,0) > 0"
+                strSQL = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From " & strTable27EQ1 & " Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxCollected,0) > 0"
                 ' Col 3.5 takes only rows with tax collected above zero whose reason code starts
                 ' with 'A'. These are the lower-rate rows that 3.3 leaves out.
                 Call DataGateway.CheckDatabaseConnection()
@@ -140,7 +140,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmd = Nothing
 
                 '============== Col 4.2 ============= ' 4.ii.b
-                strSQL = "Select IsNull(Sum(TotalTaxCollected),0) as AmtOfTaxDeductedOn8 From [" & strTable27EQ1 & "] Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxCollected,0) > 0"
+                strSQL = "Select IsNull(Sum(TotalTaxCollected),0) as AmtOfTaxDeductedOn8 From " & strTable27EQ1 & " Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxCollected,0) > 0"
                 ' Col 4.2 is the tax on the same 'A' rows as 3.5. Keep the two filters identical,
                 ' or the tax will no longer match its amount.
                 Call DataGateway.CheckDatabaseConnection()
@@ -156,7 +156,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmd = Nothing
 
                 '============== Col 4.3 ============= ' 4.ii.c
-                strSQL = "Select IsNull(Sum(TotalTaxCollected),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From [" & strTable27EQ1 & "] Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') And ChallanRowNo = 0" & " And CollectionCode Like @CollectionCode + '%'" & " And Isnull(TotalTaxCollected,0) > 0"
+                strSQL = "Select IsNull(Sum(TotalTaxCollected),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From " & strTable27EQ1 & " Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') And ChallanRowNo = 0" & " And CollectionCode Like @CollectionCode + '%'" & " And Isnull(TotalTaxCollected,0) > 0"
                 ' Col 4.3 ignores the reason code. It takes any non-deleted row with tax collected
                 ' above zero and ChallanRowNo = 0, so it can include rows from both 3.4 and 4.2. A
                 ' NULL ChallanRowNo fails "= 0" and is not counted.
@@ -176,10 +176,10 @@ Partial Public Class frmTDSReportFor3CD
 
             ' Quarter 2 repeats the quarter 1 queries against strTable27EQ2 with
             ' str27EQ2ReturnType. The same filters and pairing rules apply.
-            If str27EQ2ReturnType <> "" And CheckTableExist(strTable27EQ2) = True Then
+            If str27EQ2ReturnType <> "" And CheckTableExist(strYearTable27EQ) = True Then
 
                 '============== Col 5 ============
-                strSQL = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt From [" & strTable27EQ2 & "] Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'"
+                strSQL = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt From " & strTable27EQ2 & " Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'"
                 Call DataGateway.CheckDatabaseConnection()
                 cmd = New SqlClient.SqlCommand(strSQL, cnTPTDS)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -193,7 +193,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmd = Nothing
 
                 '============== Col 3.2 =============
-                strSQL = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From [" & strTable27EQ2 & "] Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('B','T','Y','S','Z','R') And Isnull(TotalTaxCollected,0) > 0"
+                strSQL = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From " & strTable27EQ2 & " Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('B','T','Y','S','Z','R') And Isnull(TotalTaxCollected,0) > 0"
                 Call DataGateway.CheckDatabaseConnection()
                 cmd = New SqlClient.SqlCommand(strSQL, cnTPTDS)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -207,7 +207,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmd = Nothing
 
                 '============== Col 3.3 ============= ' 3.ii.c.
-                strSQL = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From [" & strTable27EQ2 & "] Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxCollected,0) > 0"
+                strSQL = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From " & strTable27EQ2 & " Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxCollected,0) > 0"
                 Call DataGateway.CheckDatabaseConnection()
                 cmd = New SqlClient.SqlCommand(strSQL, cnTPTDS)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -221,7 +221,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmd = Nothing
 
                 '============== Col 3.4 ============= ' 3.ii.d.
-                strSQL = "Select IsNull(Sum(TotalTaxCollected),0) as AmtOfTaxDeductedOutOf6 From [" & strTable27EQ2 & "] Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxCollected,0) > 0"
+                strSQL = "Select IsNull(Sum(TotalTaxCollected),0) as AmtOfTaxDeductedOutOf6 From " & strTable27EQ2 & " Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxCollected,0) > 0"
                 Call DataGateway.CheckDatabaseConnection()
                 cmd = New SqlClient.SqlCommand(strSQL, cnTPTDS)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -235,7 +235,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmd = Nothing
 
                 '============== Col 3.5 ============= ' 3.ii.e.
-                strSQL = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From [" & strTable27EQ2 & "] Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxCollected,0) > 0"
+                strSQL = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From " & strTable27EQ2 & " Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxCollected,0) > 0"
                 Call DataGateway.CheckDatabaseConnection()
                 cmd = New SqlClient.SqlCommand(strSQL, cnTPTDS)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -249,7 +249,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmd = Nothing
 
                 '============== Col 4.2 ============= ' 4.ii.b
-                strSQL = "Select IsNull(Sum(TotalTaxCollected),0) as AmtOfTaxDeductedOn8 From [" & strTable27EQ2 & "] Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxCollected,0) > 0"
+                strSQL = "Select IsNull(Sum(TotalTaxCollected),0) as AmtOfTaxDeductedOn8 From " & strTable27EQ2 & " Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxCollected,0) > 0"
                 Call DataGateway.CheckDatabaseConnection()
                 cmd = New SqlClient.SqlCommand(strSQL, cnTPTDS)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -263,7 +263,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmd = Nothing
 
                 '============== Col 4.3 ============= ' 4.ii.c
-                strSQL = "Select IsNull(Sum(TotalTaxCollected),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From [" & strTable27EQ2 & "] Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') And ChallanRowNo = 0" & " And CollectionCode Like @CollectionCode + '%'" & " And Isnull(TotalTaxCollected,0) > 0"
+                strSQL = "Select IsNull(Sum(TotalTaxCollected),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From " & strTable27EQ2 & " Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') And ChallanRowNo = 0" & " And CollectionCode Like @CollectionCode + '%'" & " And Isnull(TotalTaxCollected,0) > 0"
                 Call DataGateway.CheckDatabaseConnection()
                 cmd = New SqlClient.SqlCommand(strSQL, cnTPTDS)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -279,10 +279,10 @@ Partial Public Class frmTDSReportFor3CD
             End If
 
             ' Quarter 3 repeats the same queries against strTable27EQ3 with str27EQ3ReturnType.
-            If str27EQ3ReturnType <> "" And CheckTableExist(strTable27EQ3) = True Then
+            If str27EQ3ReturnType <> "" And CheckTableExist(strYearTable27EQ) = True Then
 
                 '============== Col 5 ============
-                strSQL = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt From [" & strTable27EQ3 & "] Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'"
+                strSQL = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt From " & strTable27EQ3 & " Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'"
                 Call DataGateway.CheckDatabaseConnection()
                 cmd = New SqlClient.SqlCommand(strSQL, cnTPTDS)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -296,7 +296,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmd = Nothing
 
                 '============== Col 3.2 =============
-                strSQL = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From [" & strTable27EQ3 & "] Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('B','T','Y','S','Z','R') And Isnull(TotalTaxCollected,0) > 0"
+                strSQL = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From " & strTable27EQ3 & " Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('B','T','Y','S','Z','R') And Isnull(TotalTaxCollected,0) > 0"
                 Call DataGateway.CheckDatabaseConnection()
                 cmd = New SqlClient.SqlCommand(strSQL, cnTPTDS)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -310,7 +310,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmd = Nothing
 
                 '============== Col 3.3 ============= ' 3.ii.c.
-                strSQL = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From [" & strTable27EQ3 & "] Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxCollected,0) > 0"
+                strSQL = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From " & strTable27EQ3 & " Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxCollected,0) > 0"
                 Call DataGateway.CheckDatabaseConnection()
                 cmd = New SqlClient.SqlCommand(strSQL, cnTPTDS)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -324,7 +324,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmd = Nothing
 
                 '============== Col 3.4 ============= ' 3.ii.d.
-                strSQL = "Select IsNull(Sum(TotalTaxCollected),0) as AmtOfTaxDeductedOutOf6 From [" & strTable27EQ3 & "] Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxCollected,0) > 0"
+                strSQL = "Select IsNull(Sum(TotalTaxCollected),0) as AmtOfTaxDeductedOutOf6 From " & strTable27EQ3 & " Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxCollected,0) > 0"
                 Call DataGateway.CheckDatabaseConnection()
                 cmd = New SqlClient.SqlCommand(strSQL, cnTPTDS)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -338,7 +338,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmd = Nothing
 
                 '============== Col 3.5 ============= ' 3.ii.e.
-                strSQL = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From [" & strTable27EQ3 & "] Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxCollected,0) > 0"
+                strSQL = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From " & strTable27EQ3 & " Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxCollected,0) > 0"
                 Call DataGateway.CheckDatabaseConnection()
                 cmd = New SqlClient.SqlCommand(strSQL, cnTPTDS)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -352,7 +352,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmd = Nothing
 
                 '============== Col 4.2 ============= ' 4.ii.b
-                strSQL = "Select IsNull(Sum(TotalTaxCollected),0) as AmtOfTaxDeductedOn8 From [" & strTable27EQ3 & "] Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxCollected,0) > 0"
+                strSQL = "Select IsNull(Sum(TotalTaxCollected),0) as AmtOfTaxDeductedOn8 From " & strTable27EQ3 & " Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxCollected,0) > 0"
                 Call DataGateway.CheckDatabaseConnection()
                 cmd = New SqlClient.SqlCommand(strSQL, cnTPTDS)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -366,7 +366,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmd = Nothing
 
                 '============== Col 4.3 ============= ' 4.ii.c
-                strSQL = "Select IsNull(Sum(TotalTaxCollected),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From [" & strTable27EQ3 & "] Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') And ChallanRowNo = 0" & " And CollectionCode Like @CollectionCode + '%'" & " And Isnull(TotalTaxCollected,0) > 0"
+                strSQL = "Select IsNull(Sum(TotalTaxCollected),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From " & strTable27EQ3 & " Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') And ChallanRowNo = 0" & " And CollectionCode Like @CollectionCode + '%'" & " And Isnull(TotalTaxCollected,0) > 0"
                 Call DataGateway.CheckDatabaseConnection()
                 cmd = New SqlClient.SqlCommand(strSQL, cnTPTDS)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -382,10 +382,10 @@ Partial Public Class frmTDSReportFor3CD
             End If
 
             ' Quarter 4 repeats the same queries against strTable27EQ4 with str27EQ4ReturnType.
-            If str27EQ4ReturnType <> "" And CheckTableExist(strTable27EQ4) = True Then
+            If str27EQ4ReturnType <> "" And CheckTableExist(strYearTable27EQ) = True Then
 
                 '============== Col 5 ============
-                strSQL = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt From [" & strTable27EQ4 & "] Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'"
+                strSQL = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt From " & strTable27EQ4 & " Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'"
                 Call DataGateway.CheckDatabaseConnection()
                 cmd = New SqlClient.SqlCommand(strSQL, cnTPTDS)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -399,7 +399,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmd = Nothing
 
                 '============== Col 3.2 =============
-                strSQL = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From [" & strTable27EQ4 & "] Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('B','T','Y','S','Z','R') And Isnull(TotalTaxCollected,0) > 0"
+                strSQL = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From " & strTable27EQ4 & " Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('B','T','Y','S','Z','R') And Isnull(TotalTaxCollected,0) > 0"
                 Call DataGateway.CheckDatabaseConnection()
                 cmd = New SqlClient.SqlCommand(strSQL, cnTPTDS)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -413,7 +413,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmd = Nothing
 
                 '============== Col 3.3 ============= ' 3.ii.c.
-                strSQL = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From [" & strTable27EQ4 & "] Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxCollected,0) > 0"
+                strSQL = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From " & strTable27EQ4 & " Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxCollected,0) > 0"
                 Call DataGateway.CheckDatabaseConnection()
                 cmd = New SqlClient.SqlCommand(strSQL, cnTPTDS)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -427,7 +427,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmd = Nothing
 
                 '============== Col 3.4 ============= ' 3.ii.d.
-                strSQL = "Select IsNull(Sum(TotalTaxCollected),0) as AmtOfTaxDeductedOutOf6 From [" & strTable27EQ4 & "] Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxCollected,0) > 0"
+                strSQL = "Select IsNull(Sum(TotalTaxCollected),0) as AmtOfTaxDeductedOutOf6 From " & strTable27EQ4 & " Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxCollected,0) > 0"
                 Call DataGateway.CheckDatabaseConnection()
                 cmd = New SqlClient.SqlCommand(strSQL, cnTPTDS)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -441,7 +441,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmd = Nothing
 
                 '============== Col 3.5 ============= ' 3.ii.e.
-                strSQL = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From [" & strTable27EQ4 & "] Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxCollected,0) > 0"
+                strSQL = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From " & strTable27EQ4 & " Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxCollected,0) > 0"
                 Call DataGateway.CheckDatabaseConnection()
                 cmd = New SqlClient.SqlCommand(strSQL, cnTPTDS)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -455,7 +455,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmd = Nothing
 
                 '============== Col 4.2 ============= ' 4.ii.b
-                strSQL = "Select IsNull(Sum(TotalTaxCollected),0) as AmtOfTaxDeductedOn8 From [" & strTable27EQ4 & "] Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxCollected,0) > 0"
+                strSQL = "Select IsNull(Sum(TotalTaxCollected),0) as AmtOfTaxDeductedOn8 From " & strTable27EQ4 & " Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And CollectionCode Like @CollectionCode + '%'" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxCollected,0) > 0"
                 Call DataGateway.CheckDatabaseConnection()
                 cmd = New SqlClient.SqlCommand(strSQL, cnTPTDS)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -469,7 +469,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmd = Nothing
 
                 '============== Col 4.3 ============= ' 4.ii.c
-                strSQL = "Select IsNull(Sum(TotalTaxCollected),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From [" & strTable27EQ4 & "] Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') And ChallanRowNo = 0" & " And CollectionCode Like @CollectionCode + '%'" & " And Isnull(TotalTaxCollected,0) > 0"
+                strSQL = "Select IsNull(Sum(TotalTaxCollected),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From " & strTable27EQ4 & " Where AssesseeNo = @AssesseeNo" & " And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') And ChallanRowNo = 0" & " And CollectionCode Like @CollectionCode + '%'" & " And Isnull(TotalTaxCollected,0) > 0"
                 Call DataGateway.CheckDatabaseConnection()
                 cmd = New SqlClient.SqlCommand(strSQL, cnTPTDS)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)

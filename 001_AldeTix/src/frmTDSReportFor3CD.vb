@@ -55,6 +55,8 @@ Partial Public Class frmTDSReportFor3CD
     Dim strChallanTable26Q1 As String, strChallanTable26Q2 As String, strChallanTable26Q3 As String, strChallanTable26Q4 As String
     Dim strChallanTable27Q1 As String, strChallanTable27Q2 As String, strChallanTable27Q3 As String, strChallanTable27Q4 As String
     Dim strChallanTable27EQ1 As String, strChallanTable27EQ2 As String, strChallanTable27EQ3 As String, strChallanTable27EQ4 As String
+    ' The year tables the quarters above are read from (frmTDSReportFor3CD_Load).
+    Dim strYearTable24Q, strYearTable26Q, strYearTable27Q, strYearTable27EQ As String
 
     ''' <summary>
     ''' Declared without New, these lists are Nothing until assigned, so adding to them before that
