@@ -55,14 +55,17 @@ Partial Public Class frmForm131_16A
         strSQL = "Select Address1, Address2, Address3, Pin,Upper(PAN) as PAN1  from TDS_DeducteeDetails Where AssesseeNo = " & lblAssesseeNo.Text & " And FormNo ='27Q' "
         dt = GetTable(strSQL)
 
+        ' The return's year table: 001's Form 144, or 006's 27Q form, which names it with the year as
+        ' shown (the file is linked into 006).
+        Dim tblYear As String = If(Me.GetType.Namespace = "ObtaNex", "TDS_NonResidentTDSTransaction_" & frmAssesseeIndex.cboFY.Text, "TDSForm144_NonResidentTDSTransaction_" & TaxPro_TDS.strTaxYear)
         If blnIsMySql = False Then
-            strSQLDeduction = "TDSForm144_NonResidentTDSTransaction_" & TaxPro_TDS.strTaxYear
+            strSQLDeduction = "[" & tblYear & "]"
         Else
-            strSQLDeduction = "`TDSForm144_NonResidentTDSTransaction_" & TaxPro_TDS.strTaxYear & "`"
+            strSQLDeduction = "`" & tblYear & "`"
         End If
         strSQLDeposit = "TDS_ComputationChallan"
 
-        If CheckTableExist(strSQLDeduction.Trim("`"c)) = False Then
+        If CheckTableExist(strSQLDeduction.Trim("["c, "]"c, "`"c)) = False Then
             MsgBox("TDS Data Not Present for the Selected Quarter of the AY", vbInformation)
             Exit Sub
         End If

@@ -49,4 +49,38 @@ Public Class ReturnReaderTests
         Assert.Equal("80000", CStr(Sql("Select Sum(AmountPaid) From TDS_Form16A_PaymentSummary" & where)))
         Assert.Equal("0510001", CStr(Sql("Select BankBranchCode From TDS_Form16A_AnnexureII" & where)))
     End Sub
+
+    <Fact>
+    Public Sub Form16A_CorporateNonResidentRouteGeneratesFromThe27QReturn()
+        Dim no = NewAssessee()
+        SaveQuarter("lbl27Q1_Click", "frmNonSalaryNonResidence", 8000,
+                    Sub(sheet, fy)
+                        sheet.Cells(2, 1).Value = "OVERSEAS LICENSOR"
+                        sheet.Cells(0, 1).Value = "20/06/" & fy.Substring(0, 4)
+                        sheet.Cells(1, 1).Value = "20/06/" & fy.Substring(0, 4)
+                        sheet.Cells(3, 1).Value = "Royalty"
+                        sheet.Cells(3, 5).Value = "AAACL5678L"
+                        sheet.Cells(5, 1).Value = 80000
+                        sheet.Cells(3, 3).Value = 8000
+                    End Sub)
+        Dim editions = {"blnETDSStandard", "blnETDSProfessional", "blnETDSCorporate"}
+        Dim kept = editions.Select(Function(e) GlobalValue(e)).ToArray()
+        For i = 0 To 2 : SetGlobal(editions(i), i = 2) : Next
+        Try
+            Ui.Run(Sub() Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form16ASoftwareToolStripMenuItem").PerformClick())
+            Dim f = OpenForm("frmForm131_16A")
+            Ui.Messages.Clear()
+            LeavingInputBoxes(Sub()
+                                  Field(Of RadioButton)(f, "radCorporateNonResidance").PerformClick()
+                                  Field(Of ComboBox)(f, "cboQuarter").Text = "Q1"
+                                  Field(Of Control)(f, "txtReceiptNumber").Text = "123456789012345"
+                                  Click(f, "btnGenerateCertificate_Click")
+                              End Sub)
+        Finally
+            For i = 0 To 2 : SetGlobal(editions(i), kept(i)) : Next
+        End Try
+        Dim where = " From TDS_Form16A Where AssesseeNo=" & no & " And CertificateGeneratedFrom='NonResidenceComputation'"
+        Assert.True("8000" = CStr(Sql("Select TotalTaxDeducted" & where)), String.Join(" | ", Ui.Messages))
+        Assert.Equal("0510001", CStr(Sql("Select BankBranchCode From TDS_Form16A_AnnexureII Where AssesseeNo=" & no & " And CertificateID=(Select CertificateID" & where & ")")))
+    End Sub
 End Class
