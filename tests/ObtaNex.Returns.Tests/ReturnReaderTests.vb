@@ -1,6 +1,7 @@
 ' Readers of a 26Q quarter saved through its form: the e-TDS report's transaction list (main menu,
 ' Reports, "TDS Transation All") and Form 16A on the Corporate edition's route (main menu), which
-' both read the year table the form saves, with the challan its rows are tagged to.
+' both read the year table the form saves, with the challan its rows are tagged to; Form 16A's
+' non-resident Corporate route likewise from a 27Q quarter.
 Public Class ReturnReaderTests
     <Fact>
     Public Sub TdsTransactionAll_ListsTheSavedRowsWithTheirChallan()
@@ -26,24 +27,7 @@ Public Class ReturnReaderTests
     Public Sub Form16A_CorporateRouteGeneratesFromThe26QReturn()
         Dim no = NewAssessee()
         Save26QQuarter()
-        ' The Corporate edition (the settings' ProductType CORPORATE) opens Form 16A on its
-        ' Corporate route.
-        Dim editions = {"blnETDSStandard", "blnETDSProfessional", "blnETDSCorporate"}
-        Dim kept = editions.Select(Function(e) GlobalValue(e)).ToArray()
-        For i = 0 To 2 : SetGlobal(editions(i), i = 2) : Next
-        Try
-            Ui.Run(Sub() Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form16ASoftwareToolStripMenuItem").PerformClick())
-            Dim f = OpenForm("frmForm131_16A")
-            Ui.Messages.Clear()
-            LeavingInputBoxes(Sub()
-                                  Assert.True(Field(Of RadioButton)(f, "radCorporate").Checked)
-                                  Field(Of ComboBox)(f, "cboQuarter").Text = "Q1"
-                                  Field(Of Control)(f, "txtReceiptNumber").Text = "123456789012345"
-                                  Click(f, "btnGenerateCertificate_Click")
-                              End Sub)
-        Finally
-            For i = 0 To 2 : SetGlobal(editions(i), kept(i)) : Next
-        End Try
+        GenerateOnCorporateEdition(Sub(f) Assert.True(Field(Of RadioButton)(f, "radCorporate").Checked))
         Dim where = " Where AssesseeNo=" & no & " And CertificateID=(Select CertificateID From TDS_Form16A Where AssesseeNo=" & no & " And CertificateGeneratedFrom='NonSalaryComputation')"
         Assert.True("7500" = CStr(Sql("Select TotalTaxDeducted From TDS_Form16A Where AssesseeNo=" & no & " And CertificateGeneratedFrom='NonSalaryComputation'")), String.Join(" | ", Ui.Messages))
         Assert.Equal("80000", CStr(Sql("Select Sum(AmountPaid) From TDS_Form16A_PaymentSummary" & where)))
@@ -63,6 +47,16 @@ Public Class ReturnReaderTests
                         sheet.Cells(5, 1).Value = 80000
                         sheet.Cells(3, 3).Value = 8000
                     End Sub)
+        GenerateOnCorporateEdition(Sub(f) Field(Of RadioButton)(f, "radCorporateNonResidance").PerformClick())
+        Dim where = " From TDS_Form16A Where AssesseeNo=" & no & " And CertificateGeneratedFrom='NonResidenceComputation'"
+        Assert.True("8000" = CStr(Sql("Select TotalTaxDeducted" & where)), String.Join(" | ", Ui.Messages))
+        Assert.Equal("0510001", CStr(Sql("Select BankBranchCode From TDS_Form16A_AnnexureII Where AssesseeNo=" & no & " And CertificateID=(Select CertificateID" & where & ")")))
+    End Sub
+
+    ' Form 16A from the main menu in the Corporate edition (the settings' ProductType CORPORATE),
+    ' which opens it on its Corporate route: the route chosen by the given step, Q1, a receipt
+    ' number, Generate.
+    Private Shared Sub GenerateOnCorporateEdition(route As Action(Of Form))
         Dim editions = {"blnETDSStandard", "blnETDSProfessional", "blnETDSCorporate"}
         Dim kept = editions.Select(Function(e) GlobalValue(e)).ToArray()
         For i = 0 To 2 : SetGlobal(editions(i), i = 2) : Next
@@ -71,7 +65,7 @@ Public Class ReturnReaderTests
             Dim f = OpenForm("frmForm131_16A")
             Ui.Messages.Clear()
             LeavingInputBoxes(Sub()
-                                  Field(Of RadioButton)(f, "radCorporateNonResidance").PerformClick()
+                                  route(f)
                                   Field(Of ComboBox)(f, "cboQuarter").Text = "Q1"
                                   Field(Of Control)(f, "txtReceiptNumber").Text = "123456789012345"
                                   Click(f, "btnGenerateCertificate_Click")
@@ -79,8 +73,5 @@ Public Class ReturnReaderTests
         Finally
             For i = 0 To 2 : SetGlobal(editions(i), kept(i)) : Next
         End Try
-        Dim where = " From TDS_Form16A Where AssesseeNo=" & no & " And CertificateGeneratedFrom='NonResidenceComputation'"
-        Assert.True("8000" = CStr(Sql("Select TotalTaxDeducted" & where)), String.Join(" | ", Ui.Messages))
-        Assert.Equal("0510001", CStr(Sql("Select BankBranchCode From TDS_Form16A_AnnexureII Where AssesseeNo=" & no & " And CertificateID=(Select CertificateID" & where & ")")))
     End Sub
 End Class
