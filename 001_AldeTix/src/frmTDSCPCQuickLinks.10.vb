@@ -40,27 +40,19 @@ Partial Public Class frmTDSCPCQuickLinks
             If chkAutoFillDataFromComputation.Checked = True Then
                 Call CheckTDSNonSalaryTDSTransactionTable()
             Else
-                ' For year "2023-24" and quarter "Q1" this gives TDS_Form26QChallan_2023_24_Q1.
-                ' Hyphens are replaced so the name needs no quoting on either database.
-                lblTableName = "TDS_Form26QChallan_" & cboFY.Text.Replace("-", "_") & "_" & cboQuarter.Text
-                lblTableName2 = "TDS_Form26QTDS_" & cboFY.Text.Replace("-", "_") & "_" & cboQuarter.Text
+                ' The 26Q return keeps the quarter's rows in the year's table (001's Form 140, 006's
+                ' 26Q form, which names it with the year as shown) and its challans in
+                ' TDS_ComputationChallan by year and quarter; both are read under the column names
+                ' used below.
+                lblTableName = "(Select AssesseeNo, ReturnType, ChallanID As SrNo, BSRCode As BankBranchCodeReceiptNo, DateOfDeposit As DateOfChallan, ModeOfDeposite As ModeOfDeposit, ChallanNo As ChallanDDOSNo, TotalTaxDeposited From TDS_ComputationChallan Where FY = '" & cboFY.Text & "' And Quarter = '" & cboQuarter.Text & "') C"
+                lblTableName2 = If(Me.GetType.Namespace = "ObtaNex", "TDS_NonSalaryTDSTransaction_" & cboFY.Text, "TDSForm140_NonSalaryTDSTransaction_" & cboFY.Text.Replace("-", "_"))
 
-                ' Existence is checked with the plain names, before any bracket or backtick
+                ' Existence is checked with the plain name, before any bracket or backtick
                 ' quoting is added.
-                If CheckTableExist(lblTableName) = False Then
-                    Exit Sub
-                End If
                 If CheckTableExist(lblTableName2) = False Then
                     Exit Sub
                 End If
-
-                If blnIsMySql = False Then
-                    lblTableName = "TDS_Form26QChallan_" & cboFY.Text.Replace("-", "_") & "_" & cboQuarter.Text
-                    lblTableName2 = "TDS_Form26QTDS_" & cboFY.Text.Replace("-", "_") & "_" & cboQuarter.Text
-                Else
-                    lblTableName = "`TDS_Form26QChallan_" & cboFY.Text.Replace("-", "_") & "_" & cboQuarter.Text & "`"
-                    lblTableName2 = "`TDS_Form26QTDS_" & cboFY.Text.Replace("-", "_") & "_" & cboQuarter.Text & "`"
-                End If
+                lblTableName2 = "(Select AssesseeNo, ReturnType, PANFlag, TagedChallanID As ChallanRowNo, PAN As DudecteePAN, TotalTDS As TotalTaxDeducted From " & If(blnIsMySql, "`" & lblTableName2 & "`", "[" & lblTableName2 & "]") & " Where Quarter = '" & cboQuarter.Text & "') T"
                 If blnRevised = True Then
                     ' Grouped per challan row and sorted by count, so the first row read is the
                     ' challan used by the most deductee rows. Placeholder PANs and zero-tax rows
@@ -106,8 +98,8 @@ Partial Public Class frmTDSCPCQuickLinks
                 lnSQL2 = "Select  BSRCode as BankBranchCode,DateOfDeposit as DateOfChallan,ChallanNo,TotalTaxDeposited from TDS_ComputationChallan Where AssesseeNo = " & lnAssesseeNo & " And ChallanID =" & lnChallan
             Else
                 If blnRevised = True Then
-                    ' The 26Q challan table uses different column names. They are aliased so the
-                    ' reader below can use the same names for every form.
+                    ' The 26Q challan columns are aliased so the reader below can use the same
+                    ' names for every form.
                     lnSQL2 = "Select  BankBranchCodeReceiptNo as BankBranchCode,DateOfChallan,ModeOfDeposit,ChallanDDOSNo as ChallanNo,TotalTaxDeposited from " & lblTableName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType ='Revised' And SrNo=" & lnChallan
                 Else
                     lnSQL2 = "Select  BankBranchCodeReceiptNo as BankBranchCode,DateOfChallan,ModeOfDeposit,ChallanDDOSNo as ChallanNo,TotalTaxDeposited from " & lblTableName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType ='Original' And SrNo=" & lnChallan
@@ -122,23 +114,14 @@ Partial Public Class frmTDSCPCQuickLinks
                 ' per ChallanID, not tagged transactions.
                 lnSQL = "Select ChallanID, Count(ChallanID) from TDS_ComputationChallan Where AssesseeNo = " & lnAssesseeNo & " And TotalTaxDeposited > 0 And ChallanID IN ( Select Distinct TagedChallanID From TDS_NonResidentTDSTransaction_" & cboFY.Text & "  Where AssesseeNo = " & lnAssesseeNo & " And ReturnType ='Original' And Quarter='" & cboQuarter.Text & "' And TagedChallanID > 0 And PAN NOT IN ('PANNOTAVBL','PANINVALID','PANAPPLIED','')) Group By ChallanID  Order by  Count(ChallanID) Desc"
             Else
-                lblTableName = "TDS_Form27QChallan_" & cboFY.Text.Replace("-", "_") & "_" & cboQuarter.Text
-                lblTableName2 = "TDS_Form27QTDS_" & cboFY.Text.Replace("-", "_") & "_" & cboQuarter.Text
+                ' The 27Q return: 001's Form 144 or 006's 27Q year table, challans as for 26Q.
+                lblTableName = "(Select AssesseeNo, ReturnType, ChallanID As SrNo, BSRCode As BankBranchCode, DateOfDeposit As DateOfChallan, ModeOfDeposite As ModeOfDeposit, ChallanNo, TotalTaxDeposited From TDS_ComputationChallan Where FY = '" & cboFY.Text & "' And Quarter = '" & cboQuarter.Text & "') C"
+                lblTableName2 = If(Me.GetType.Namespace = "ObtaNex", "TDS_NonResidentTDSTransaction_" & cboFY.Text, "TDSForm144_NonResidentTDSTransaction_" & cboFY.Text.Replace("-", "_"))
 
-                If CheckTableExist(lblTableName) = False Then
-                    Exit Sub
-                End If
                 If CheckTableExist(lblTableName2) = False Then
                     Exit Sub
                 End If
-
-                If blnIsMySql = False Then
-                    lblTableName = "[TDS_Form27QChallan_" & cboFY.Text.Replace("-", "_") & "_" & cboQuarter.Text & "]"
-                    lblTableName2 = "[TDS_Form27QTDS_" & cboFY.Text.Replace("-", "_") & "_" & cboQuarter.Text & "]"
-                Else
-                    lblTableName = "`TDS_Form27QChallan_" & cboFY.Text.Replace("-", "_") & "_" & cboQuarter.Text & "`"
-                    lblTableName2 = "`TDS_Form27QTDS_" & cboFY.Text.Replace("-", "_") & "_" & cboQuarter.Text & "`"
-                End If
+                lblTableName2 = "(Select AssesseeNo, ReturnType, PANFlag, TagedChallanID As ChallanRowNo, PAN As DudecteePAN, TotalTDS As TotalTaxDeducted From " & If(blnIsMySql, "`" & lblTableName2 & "`", "[" & lblTableName2 & "]") & " Where Quarter = '" & cboQuarter.Text & "') T"
                 If blnRevised = True Then
                     lnSQL = "Select ChallanRowNo, Count(ChallanRowNo) from " & lblTableName2 & " Where AssesseeNo = " & lblAssesseeNo.Text & "  And ReturnType ='Revised' And TotalTaxDeducted > 0 And DudecteePAN NOT IN ('PANNOTAVBL','PANINVALID','PANAPPLIED','') And PANFlag='Y' Group By ChallanRowNo  Order by  Count(ChallanRowNo) Desc"
                 Else
@@ -190,25 +173,16 @@ Partial Public Class frmTDSCPCQuickLinks
             If chkAutoFillDataFromComputation.Checked = True Then
                 Call CheckTDSSalaryTDSComputationTable()
             Else
-                lblTableName = "TDS_Form24QChallan_" & cboFY.Text.Replace("-", "_") & "_" & cboQuarter.Text
-                lblTableName2 = "TDS_Form24QTDS_" & cboFY.Text.Replace("-", "_") & "_" & cboQuarter.Text
+                ' The 24Q return: 001's Form 138 or 006's 24Q year table, challans as for 26Q.
+                lblTableName = "(Select AssesseeNo, ReturnType, ChallanID As SrNo, BSRCode, DateOfDeposit, ModeOfDeposite As Mode, ChallanNo, TotalTaxDeposited From TDS_ComputationChallan Where FY = '" & cboFY.Text & "' And Quarter = '" & cboQuarter.Text & "') C"
+                lblTableName2 = If(Me.GetType.Namespace = "ObtaNex", "TDS_SalaryTDSTransaction_" & cboFY.Text, "TDSForm138_SalaryTDSTransaction_" & cboFY.Text.Replace("-", "_"))
 
-                If CheckTableExist(lblTableName) = False Then
-                    Exit Sub
-                End If
                 If CheckTableExist(lblTableName2) = False Then
                     Exit Sub
                 End If
-
-                If blnIsMySql = False Then
-                    lblTableName = "[TDS_Form24QChallan_" & cboFY.Text.Replace("-", "_") & "_" & cboQuarter.Text & "]"
-                    lblTableName2 = "[TDS_Form24QTDS_" & cboFY.Text.Replace("-", "_") & "_" & cboQuarter.Text & "]"
-                Else
-                    lblTableName = "`TDS_Form24QChallan_" & cboFY.Text.Replace("-", "_") & "_" & cboQuarter.Text & "`"
-                    lblTableName2 = "`TDS_Form24QTDS_" & cboFY.Text.Replace("-", "_") & "_" & cboQuarter.Text & "`"
-                End If
+                lblTableName2 = "(Select AssesseeNo, ReturnType, PANFlag, TagedChallanID As ChallanNo, PAN, TotalTDS As TotalTDSDeducted From " & If(blnIsMySql, "`" & lblTableName2 & "`", "[" & lblTableName2 & "]") & " Where Quarter = '" & cboQuarter.Text & "') T"
                 If blnRevised = True Then
-                    ' 24Q tables group on ChallanNo and filter on TotalTDSDeducted and PAN, unlike
+                    ' 24Q rows group on ChallanNo and filter on TotalTDSDeducted and PAN, unlike
                     ' the ChallanRowNo, TotalTaxDeducted and DudecteePAN columns of 26Q and 27Q.
                     lnSQL = "Select ChallanNo, Count(ChallanNo) from " & lblTableName2 & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType ='Revised' And TotalTDSDeducted > 0 And PAN NOT IN ('PANNOTAVBL','PANINVALID','PANAPPLIED','') And PANFlag='Y' Group By ChallanNo  Order by  Count(ChallanNo) Desc"
                 Else
@@ -254,8 +228,8 @@ Partial Public Class frmTDSCPCQuickLinks
                 lnSQL2 = "Select BSRCode as BankBranchCode,DateOfDeposit as DateOfChallan,ChallanNo,TotalTaxDeposited from TDS_ComputationChallan Where AssesseeNo = " & lnAssesseeNo & " And ChallanID =" & lnChallan
             Else
                 If blnRevised = True Then
-                    ' The 24Q challan table stores BSRCode, DateOfDeposit and Mode. They are
-                    ' aliased to the names the reader below expects.
+                    ' The 24Q challan's BSRCode, DateOfDeposit and Mode are aliased to the names
+                    ' the reader below expects.
                     lnSQL2 = "Select BSRCode as BankBranchCode,DateOfDeposit as DateOfChallan,Mode as ModeOfDeposit,  ChallanNo,TotalTaxDeposited from " & lblTableName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType ='Revised' And SrNo=" & lnChallan
                 Else
                     lnSQL2 = "Select BSRCode as BankBranchCode,DateOfDeposit as DateOfChallan,Mode as ModeOfDeposit,  ChallanNo,TotalTaxDeposited from " & lblTableName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType ='Original' And SrNo=" & lnChallan
@@ -267,20 +241,14 @@ Partial Public Class frmTDSCPCQuickLinks
             If chkAutoFillDataFromComputation.Checked = True Then
                 lnSQL = "Select ChallanID, Count(ChallanID) from TDS_ComputationChallan Where AssesseeNo = " & lnAssesseeNo & " And TotalTaxDeposited > 0 And ChallanID IN ( Select Distinct TagedChallanID From [TDS_NonSalaryTCSTransaction_" & cboFY.Text & "]  Where AssesseeNo = " & lnAssesseeNo & " And ReturnType ='Original' And Quarter='" & cboQuarter.Text & "' And TagedChallanID > 0 And PAN NOT IN ('PANNOTAVBL','PANINVALID','PANAPPLIED','')) Group By ChallanID  Order by  Count(ChallanID) Desc"
             Else
-                If blnIsMySql = False Then
-                    lblTableName = "TDS_Form27EQChallan_" & cboFY.Text.Replace("-", "_") & "_" & cboQuarter.Text
-                    lblTableName2 = "TDS_Form27EQTCS_" & cboFY.Text.Replace("-", "_") & "_" & cboQuarter.Text
-                Else
-                    lblTableName = "`TDS_Form27EQChallan_" & cboFY.Text.Replace("-", "_") & "_" & cboQuarter.Text & "`"
-                    lblTableName2 = "`TDS_Form27EQTCS_" & cboFY.Text.Replace("-", "_") & "_" & cboQuarter.Text & "`"
-                End If
+                ' The 27EQ return: 001's Form 143 or 006's 27EQ year table, challans as for 26Q.
+                lblTableName = "(Select AssesseeNo, ReturnType, ChallanID As SrNo, BSRCode As BankBranchCode, DateOfDeposit As DateOfChallan, ModeOfDeposite As ModeOfDeposit, ChallanNo, TotalTaxDeposited From TDS_ComputationChallan Where FY = '" & cboFY.Text & "' And Quarter = '" & cboQuarter.Text & "') C"
+                lblTableName2 = If(Me.GetType.Namespace = "ObtaNex", "TDS_NonSalaryTCSTransaction_" & cboFY.Text, "TDSForm143_NonSalaryTCSTransaction_" & cboFY.Text.Replace("-", "_"))
 
                 If CheckTableExist(lblTableName2) = False Then
                     Exit Sub
                 End If
-                If CheckTableExist(lblTableName) = False Then
-                    Exit Sub
-                End If
+                lblTableName2 = "(Select AssesseeNo, ReturnType, PANFlag, TagedChallanID As ChallanRowNo, PAN As PartyPAN, TotalTDS As TotalTaxCollected From " & If(blnIsMySql, "`" & lblTableName2 & "`", "[" & lblTableName2 & "]") & " Where Quarter = '" & cboQuarter.Text & "') T"
                 If blnRevised = True Then
                     lnSQL = "Select ChallanRowNo, Count(ChallanRowNo) from " & lblTableName2 & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType ='Revised' And TotalTaxCollected > 0 And PartyPAN NOT IN ('PANNOTAVBL','PANINVALID','PANAPPLIED','') And PANFlag='Y' Group By ChallanRowNo  Order by  Count(ChallanRowNo) Desc"
                 Else

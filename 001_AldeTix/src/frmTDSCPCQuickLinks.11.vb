@@ -65,16 +65,13 @@ Partial Public Class frmTDSCPCQuickLinks
         If Me.cboFY.Text < "2013-2014" Then Exit Sub
 
         If Me.cboFormType.Text = "26Q" Then
-            ' CheckTableExist gets the bare name. Only after that is the name wrapped in [] or
-            ' backticks for the query. For example, year "2023-2024" with a quarter text "Q2"
-            ' gives TDS_Form26QTDS_2023_2024_Q2.
-            strTDSTable = "TDS_Form26QTDS_" & Me.cboFY.Text.Replace("-", "_") & "_" & Me.cboQuarter.Text
+            ' The return's rows stand in the year's table (001's Form 140, 006's 26Q form, which
+            ' names it with the year as shown; 27Q, 24Q and 27EQ likewise), tied to their challan
+            ' by TagedChallanID. CheckTableExist gets the bare name; the quarter's rows are then
+            ' read under the column names used below.
+            strTDSTable = If(Me.GetType.Namespace = "ObtaNex", "TDS_NonSalaryTDSTransaction_" & Me.cboFY.Text, "TDSForm140_NonSalaryTDSTransaction_" & Me.cboFY.Text.Replace("-", "_"))
             If Not CheckTableExist(strTDSTable) Then Exit Sub
-            If blnIsMySql = False Then
-                strTDSTable = "[TDS_Form26QTDS_" & Me.cboFY.Text.Replace("-", "_") & "_" & Me.cboQuarter.Text & "]"
-            Else
-                strTDSTable = "`TDS_Form26QTDS_" & Me.cboFY.Text.Replace("-", "_") & "_" & Me.cboQuarter.Text & "`"
-            End If
+            strTDSTable = "(Select AssesseeNo, ReturnType, PANFlag, TagedChallanID As ChallanRowNo, PAN As DudecteePAN, TotalTDS As TotalTaxDeducted From " & If(blnIsMySql, "`" & strTDSTable & "`", "[" & strTDSTable & "]") & " Where Quarter = '" & Me.cboQuarter.Text & "') T"
             ' Revised returns also require PANFlag='Y'. Unlike the other three forms, 26Q keeps
             ' rows whose amount is zero.
             If blnRevised = True Then
@@ -83,41 +80,29 @@ Partial Public Class frmTDSCPCQuickLinks
                 strSQL = "Select Distinct ChallanRowNo,DudecteePAN as PAN,TotalTaxDeducted as Amount from " & strTDSTable & " Where AssesseeNo = " & Me.lblAssesseeNo.Text & " And ReturnType ='" & IIf(blnRevised = True, "Revised", "Original").ToString & "' And ChallanRowNo = " & Me.lblCNO.Text & " And DudecteePAN NOT IN ('PANNOTAVBL','PANINVALID','PANAPPLIED','') Order By ChallanRowNo,DudecteePAN,TotalTaxDeducted Desc"
             End If
         ElseIf Me.cboFormType.Text = "27Q" Then
-            strTDSTable = "TDS_Form27QTDS_" & Me.cboFY.Text.Replace("-", "_") & "_" & Me.cboQuarter.Text
+            strTDSTable = If(Me.GetType.Namespace = "ObtaNex", "TDS_NonResidentTDSTransaction_" & Me.cboFY.Text, "TDSForm144_NonResidentTDSTransaction_" & Me.cboFY.Text.Replace("-", "_"))
             If Not CheckTableExist(strTDSTable) Then Exit Sub
-            If blnIsMySql = False Then
-                strTDSTable = "[TDS_Form27QTDS_" & Me.cboFY.Text.Replace("-", "_") & "_" & Me.cboQuarter.Text & "]"
-            Else
-                strTDSTable = "`TDS_Form27QTDS_" & Me.cboFY.Text.Replace("-", "_") & "_" & Me.cboQuarter.Text & "`"
-            End If
+            strTDSTable = "(Select AssesseeNo, ReturnType, PANFlag, TagedChallanID As ChallanRowNo, PAN As DudecteePAN, TotalTDS As TotalTaxDeducted From " & If(blnIsMySql, "`" & strTDSTable & "`", "[" & strTDSTable & "]") & " Where Quarter = '" & Me.cboQuarter.Text & "') T"
             If blnRevised = True Then
                 strSQL = "Select Distinct ChallanRowNo,DudecteePAN as PAN,TotalTaxDeducted as Amount from " & strTDSTable & " Where AssesseeNo = " & Me.lblAssesseeNo.Text & " And ReturnType ='Revised' And ChallanRowNo = " & Me.lblCNO.Text & " And DudecteePAN NOT IN ('PANNOTAVBL','PANINVALID','PANAPPLIED','') And TotalTaxDeducted > 0 And PANFlag='Y' Order By ChallanRowNo,DudecteePAN,TotalTaxDeducted Desc"
             Else
                 strSQL = "Select Distinct ChallanRowNo,DudecteePAN as PAN,TotalTaxDeducted as Amount from " & strTDSTable & " Where AssesseeNo = " & Me.lblAssesseeNo.Text & " And ReturnType ='Original' And ChallanRowNo = " & Me.lblCNO.Text & " And DudecteePAN NOT IN ('PANNOTAVBL','PANINVALID','PANAPPLIED','') And TotalTaxDeducted > 0 Order By ChallanRowNo,DudecteePAN,TotalTaxDeducted Desc"
             End If
         ElseIf Me.cboFormType.Text = "24Q" Then
-            strTDSTable = "TDS_Form24QTDS_" & Me.cboFY.Text.Replace("-", "_") & "_" & Me.cboQuarter.Text
+            strTDSTable = If(Me.GetType.Namespace = "ObtaNex", "TDS_SalaryTDSTransaction_" & Me.cboFY.Text, "TDSForm138_SalaryTDSTransaction_" & Me.cboFY.Text.Replace("-", "_"))
             If Not CheckTableExist(strTDSTable) Then Exit Sub
-            If blnIsMySql = False Then
-                strTDSTable = "[TDS_Form24QTDS_" & Me.cboFY.Text.Replace("-", "_") & "_" & Me.cboQuarter.Text & "]"
-            Else
-                strTDSTable = "`TDS_Form24QTDS_" & Me.cboFY.Text.Replace("-", "_") & "_" & Me.cboQuarter.Text & "`"
-            End If
+            strTDSTable = "(Select AssesseeNo, ReturnType, PANFlag, TagedChallanID As ChallanNo, PAN, TotalTDS As TotalTDSDeducted From " & If(blnIsMySql, "`" & strTDSTable & "`", "[" & strTDSTable & "]") & " Where Quarter = '" & Me.cboQuarter.Text & "') T"
             If blnRevised = True Then
-                ' 24Q tables name the payment column ChallanNo. It is aliased to ChallanRowNo so
+                ' 24Q rows name the payment column ChallanNo. It is aliased to ChallanRowNo so
                 ' every form returns the same column names.
                 strSQL = "Select Distinct ChallanNo as ChallanRowNo,PAN, TotalTDSDeducted as Amount from " & strTDSTable & " Where AssesseeNo = " & Me.lblAssesseeNo.Text & " And ReturnType ='Revised' And ChallanNo = " & Me.lblCNO.Text & " And PAN NOT IN ('PANNOTAVBL','PANINVALID','PANAPPLIED','') And TotalTDSDeducted > 0 And PANFlag='Y' Order By ChallanNo,PAN,TotalTDSDeducted Desc"
             Else
                 strSQL = "Select Distinct ChallanNo as ChallanRowNo,PAN, TotalTDSDeducted as Amount from " & strTDSTable & " Where AssesseeNo = " & Me.lblAssesseeNo.Text & " And ReturnType ='Original' And ChallanNo = " & Me.lblCNO.Text & " And PAN NOT IN ('PANNOTAVBL','PANINVALID','PANAPPLIED','') And TotalTDSDeducted > 0 Order By ChallanNo,PAN,TotalTDSDeducted Desc"
             End If
         ElseIf Me.cboFormType.Text = "27EQ" Then
-            strTDSTable = "TDS_Form27EQTCS_" & Me.cboFY.Text.Replace("-", "_") & "_" & Me.cboQuarter.Text
+            strTDSTable = If(Me.GetType.Namespace = "ObtaNex", "TDS_NonSalaryTCSTransaction_" & Me.cboFY.Text, "TDSForm143_NonSalaryTCSTransaction_" & Me.cboFY.Text.Replace("-", "_"))
             If Not CheckTableExist(strTDSTable) Then Exit Sub
-            If blnIsMySql = False Then
-                strTDSTable = "[TDS_Form27EQTCS_" & Me.cboFY.Text.Replace("-", "_") & "_" & Me.cboQuarter.Text & "]"
-            Else
-                strTDSTable = "`TDS_Form27EQTCS_" & Me.cboFY.Text.Replace("-", "_") & "_" & Me.cboQuarter.Text & "`"
-            End If
+            strTDSTable = "(Select AssesseeNo, ReturnType, PANFlag, TagedChallanID As ChallanRowNo, PAN As PartyPAN, TotalTDS As TotalTaxCollected From " & If(blnIsMySql, "`" & strTDSTable & "`", "[" & strTDSTable & "]") & " Where Quarter = '" & Me.cboQuarter.Text & "') T"
             If blnRevised = True Then
                 strSQL = "Select Distinct ChallanRowNo,PartyPAN as PAN,TotalTaxCollected as Amount from " & strTDSTable & " Where AssesseeNo = " & Me.lblAssesseeNo.Text & " And ReturnType ='Revised' And  ChallanRowNo = " & Me.lblCNO.Text & " And PartyPAN NOT IN ('PANNOTAVBL','PANINVALID','PANAPPLIED','') And TotalTaxCollected > 0 And PANFlag='Y' Order By ChallanRowNo,PartyPAN,TotalTaxCollected Desc"
             Else
