@@ -416,9 +416,9 @@ ErrHandler:
                 End If
 
             Case "24Q"
-                strTableName = "TDS_Form24QTDS_" & cboFY.Text.Replace("-", "_") & "_Q1"
+                strTableName = If(Me.GetType.Namespace = "ObtaNex", "TDS_SalaryTDSTransaction_" & cboFY.Text, "TDSForm138_SalaryTDSTransaction_" & cboFY.Text.Replace("-", "_"))
                 If CheckTableExist(strTableName) Then
-                    strQuery = "Select Distinct PAN From " & strTableName & " Where AssesseeNo =" & ln206AssesseeNo.ToString +
+                    strQuery = "Select Distinct PAN From " & QuarterRows(strTableName, "PAN", "Q1") & " Where AssesseeNo =" & ln206AssesseeNo.ToString +
                         " And PAN NOT IN ('PANAPPLIED','PANINVALID','','PANNOTAVBL') " &
                         " And PAN Not IN( Select Distinct PAN From TDS_DeducteeDetails206AB Where AssesseeNo = " & ln206AssesseeNo & ")"
                     DT = Connect.GetTable(strQuery)
@@ -427,9 +427,9 @@ ErrHandler:
                     DT2.AcceptChanges()
                 End If
 
-                strTableName = "TDS_Form24QTDS_" & cboFY.Text.Replace("-", "_") & "_Q2"
+                strTableName = If(Me.GetType.Namespace = "ObtaNex", "TDS_SalaryTDSTransaction_" & cboFY.Text, "TDSForm138_SalaryTDSTransaction_" & cboFY.Text.Replace("-", "_"))
                 If CheckTableExist(strTableName) Then
-                    strQuery = "Select Distinct PAN From " & strTableName & " Where AssesseeNo =" & ln206AssesseeNo.ToString +
+                    strQuery = "Select Distinct PAN From " & QuarterRows(strTableName, "PAN", "Q2") & " Where AssesseeNo =" & ln206AssesseeNo.ToString +
                         " And PAN NOT IN ('PANAPPLIED','PANINVALID','','PANNOTAVBL') " &
                         " And PAN Not IN( Select Distinct PAN From TDS_DeducteeDetails206AB Where AssesseeNo = " & ln206AssesseeNo & ")"
                     DT = Connect.GetTable(strQuery)
@@ -438,9 +438,9 @@ ErrHandler:
                     DT2.AcceptChanges()
                 End If
 
-                strTableName = "TDS_Form24QTDS_" & cboFY.Text.Replace("-", "_") & "_Q3"
+                strTableName = If(Me.GetType.Namespace = "ObtaNex", "TDS_SalaryTDSTransaction_" & cboFY.Text, "TDSForm138_SalaryTDSTransaction_" & cboFY.Text.Replace("-", "_"))
                 If CheckTableExist(strTableName) Then
-                    strQuery = "Select Distinct PAN From " & strTableName & " Where AssesseeNo =" & ln206AssesseeNo.ToString +
+                    strQuery = "Select Distinct PAN From " & QuarterRows(strTableName, "PAN", "Q3") & " Where AssesseeNo =" & ln206AssesseeNo.ToString +
                         " And PAN NOT IN ('PANAPPLIED','PANINVALID','','PANNOTAVBL') " &
                         " And PAN Not IN( Select Distinct PAN From TDS_DeducteeDetails206AB Where AssesseeNo = " & ln206AssesseeNo & ")"
                     DT = Connect.GetTable(strQuery)
@@ -449,9 +449,9 @@ ErrHandler:
                     DT2.AcceptChanges()
                 End If
 
-                strTableName = "TDS_Form24QTDS_" & cboFY.Text.Replace("-", "_") & "_Q4"
+                strTableName = If(Me.GetType.Namespace = "ObtaNex", "TDS_SalaryTDSTransaction_" & cboFY.Text, "TDSForm138_SalaryTDSTransaction_" & cboFY.Text.Replace("-", "_"))
                 If CheckTableExist(strTableName) Then
-                    strQuery = "Select Distinct PAN From " & strTableName & " Where AssesseeNo =" & ln206AssesseeNo.ToString +
+                    strQuery = "Select Distinct PAN From " & QuarterRows(strTableName, "PAN", "Q4") & " Where AssesseeNo =" & ln206AssesseeNo.ToString +
                         " And PAN NOT IN ('PANAPPLIED','PANINVALID','','PANNOTAVBL') " &
                         " And PAN Not IN( Select Distinct PAN From TDS_DeducteeDetails206AB Where AssesseeNo = " & ln206AssesseeNo & ")"
                     DT = Connect.GetTable(strQuery)
@@ -460,9 +460,9 @@ ErrHandler:
                     DT2.AcceptChanges()
                 End If
             Case "26Q"
-                strTableName = "TDS_Form26QTDS_" & cboFY.Text.Replace("-", "_") & "_Q1"
+                strTableName = If(Me.GetType.Namespace = "ObtaNex", "TDS_NonSalaryTDSTransaction_" & cboFY.Text, "TDSForm140_NonSalaryTDSTransaction_" & cboFY.Text.Replace("-", "_"))
                 If CheckTableExist(strTableName) Then
-                    strQuery = "Select Distinct DudecteePAN as PAN From " & strTableName & " Where AssesseeNo =" & ln206AssesseeNo.ToString +
+                    strQuery = "Select Distinct DudecteePAN as PAN From " & QuarterRows(strTableName, "PAN As DudecteePAN", "Q1") & " Where AssesseeNo =" & ln206AssesseeNo.ToString +
                         " And DudecteePAN NOT IN ('PANAPPLIED','PANINVALID','','PANNOTAVBL') " &
                         " And DudecteePAN Not IN( Select Distinct PAN From TDS_DeducteeDetails206AB Where AssesseeNo = " & ln206AssesseeNo & ")"
                     DT = Connect.GetTable(strQuery)
@@ -471,9 +471,9 @@ ErrHandler:
                     DT2.AcceptChanges()
                 End If
 
-                strTableName = "TDS_Form26QTDS_" & cboFY.Text.Replace("-", "_") & "_Q2"
+                strTableName = If(Me.GetType.Namespace = "ObtaNex", "TDS_NonSalaryTDSTransaction_" & cboFY.Text, "TDSForm140_NonSalaryTDSTransaction_" & cboFY.Text.Replace("-", "_"))
                 If CheckTableExist(strTableName) Then
-                    strQuery = "Select Distinct DudecteePAN as PAN From " & strTableName & " Where AssesseeNo =" & ln206AssesseeNo.ToString +
+                    strQuery = "Select Distinct DudecteePAN as PAN From " & QuarterRows(strTableName, "PAN As DudecteePAN", "Q2") & " Where AssesseeNo =" & ln206AssesseeNo.ToString +
                         " And DudecteePAN NOT IN ('PANAPPLIED','PANINVALID','','PANNOTAVBL') " &
                         " And DudecteePAN Not IN( Select Distinct PAN From TDS_DeducteeDetails206AB Where AssesseeNo = " & ln206AssesseeNo & ")"
                     DT = Connect.GetTable(strQuery)
@@ -482,9 +482,9 @@ ErrHandler:
                     DT2.AcceptChanges()
                 End If
 
-                strTableName = "TDS_Form26QTDS_" & cboFY.Text.Replace("-", "_") & "_Q3"
+                strTableName = If(Me.GetType.Namespace = "ObtaNex", "TDS_NonSalaryTDSTransaction_" & cboFY.Text, "TDSForm140_NonSalaryTDSTransaction_" & cboFY.Text.Replace("-", "_"))
                 If CheckTableExist(strTableName) Then
-                    strQuery = "Select Distinct DudecteePAN as PAN From " & strTableName & " Where AssesseeNo =" & ln206AssesseeNo.ToString +
+                    strQuery = "Select Distinct DudecteePAN as PAN From " & QuarterRows(strTableName, "PAN As DudecteePAN", "Q3") & " Where AssesseeNo =" & ln206AssesseeNo.ToString +
                         " And DudecteePAN NOT IN ('PANAPPLIED','PANINVALID','','PANNOTAVBL') " &
                         " And DudecteePAN Not IN( Select Distinct PAN From TDS_DeducteeDetails206AB Where AssesseeNo = " & ln206AssesseeNo & ")"
                     DT = Connect.GetTable(strQuery)
@@ -493,9 +493,9 @@ ErrHandler:
                     DT2.AcceptChanges()
                 End If
 
-                strTableName = "TDS_Form26QTDS_" & cboFY.Text.Replace("-", "_") & "_Q4"
+                strTableName = If(Me.GetType.Namespace = "ObtaNex", "TDS_NonSalaryTDSTransaction_" & cboFY.Text, "TDSForm140_NonSalaryTDSTransaction_" & cboFY.Text.Replace("-", "_"))
                 If CheckTableExist(strTableName) Then
-                    strQuery = "Select Distinct DudecteePAN as PAN From " & strTableName & " Where AssesseeNo =" & ln206AssesseeNo.ToString +
+                    strQuery = "Select Distinct DudecteePAN as PAN From " & QuarterRows(strTableName, "PAN As DudecteePAN", "Q4") & " Where AssesseeNo =" & ln206AssesseeNo.ToString +
                         " And DudecteePAN NOT IN ('PANAPPLIED','PANINVALID','','PANNOTAVBL') " &
                         " And DudecteePAN Not IN( Select Distinct PAN From TDS_DeducteeDetails206AB Where AssesseeNo = " & ln206AssesseeNo & ")"
                     DT = Connect.GetTable(strQuery)
@@ -504,9 +504,9 @@ ErrHandler:
                     DT2.AcceptChanges()
                 End If
             Case "27Q"
-                strTableName = "TDS_Form27QTDS_" & cboFY.Text.Replace("-", "_") & "_Q1"
+                strTableName = If(Me.GetType.Namespace = "ObtaNex", "TDS_NonResidentTDSTransaction_" & cboFY.Text, "TDSForm144_NonResidentTDSTransaction_" & cboFY.Text.Replace("-", "_"))
                 If CheckTableExist(strTableName) Then
-                    strQuery = "Select Distinct DudecteePAN as PAN From " & strTableName & " Where AssesseeNo =" & ln206AssesseeNo.ToString +
+                    strQuery = "Select Distinct DudecteePAN as PAN From " & QuarterRows(strTableName, "PAN As DudecteePAN", "Q1") & " Where AssesseeNo =" & ln206AssesseeNo.ToString +
                         " And DudecteePAN NOT IN ('PANAPPLIED','PANINVALID','','PANNOTAVBL') " &
                         " And DudecteePAN Not IN( Select Distinct PAN From TDS_DeducteeDetails206AB Where AssesseeNo = " & ln206AssesseeNo & ")"
                     DT = Connect.GetTable(strQuery)
@@ -515,9 +515,9 @@ ErrHandler:
                     DT2.AcceptChanges()
                 End If
 
-                strTableName = "TDS_Form27QTDS_" & cboFY.Text.Replace("-", "_") & "_Q2"
+                strTableName = If(Me.GetType.Namespace = "ObtaNex", "TDS_NonResidentTDSTransaction_" & cboFY.Text, "TDSForm144_NonResidentTDSTransaction_" & cboFY.Text.Replace("-", "_"))
                 If CheckTableExist(strTableName) Then
-                    strQuery = "Select Distinct DudecteePAN as PAN From " & strTableName & " Where AssesseeNo =" & ln206AssesseeNo.ToString +
+                    strQuery = "Select Distinct DudecteePAN as PAN From " & QuarterRows(strTableName, "PAN As DudecteePAN", "Q2") & " Where AssesseeNo =" & ln206AssesseeNo.ToString +
                         " And DudecteePAN NOT IN ('PANAPPLIED','PANINVALID','','PANNOTAVBL') " &
                         " And DudecteePAN Not IN( Select Distinct PAN From TDS_DeducteeDetails206AB Where AssesseeNo = " & ln206AssesseeNo & ")"
                     DT = Connect.GetTable(strQuery)
@@ -526,9 +526,9 @@ ErrHandler:
                     DT2.AcceptChanges()
                 End If
 
-                strTableName = "TDS_Form27QTDS_" & cboFY.Text.Replace("-", "_") & "_Q3"
+                strTableName = If(Me.GetType.Namespace = "ObtaNex", "TDS_NonResidentTDSTransaction_" & cboFY.Text, "TDSForm144_NonResidentTDSTransaction_" & cboFY.Text.Replace("-", "_"))
                 If CheckTableExist(strTableName) Then
-                    strQuery = "Select Distinct DudecteePAN as PAN From " & strTableName & " Where AssesseeNo =" & ln206AssesseeNo.ToString +
+                    strQuery = "Select Distinct DudecteePAN as PAN From " & QuarterRows(strTableName, "PAN As DudecteePAN", "Q3") & " Where AssesseeNo =" & ln206AssesseeNo.ToString +
                         " And DudecteePAN NOT IN ('PANAPPLIED','PANINVALID','','PANNOTAVBL') " &
                         " And DudecteePAN Not IN( Select Distinct PAN From TDS_DeducteeDetails206AB Where AssesseeNo = " & ln206AssesseeNo & ")"
                     DT = Connect.GetTable(strQuery)
@@ -537,9 +537,9 @@ ErrHandler:
                     DT2.AcceptChanges()
                 End If
 
-                strTableName = "TDS_Form27QTDS_" & cboFY.Text.Replace("-", "_") & "_Q4"
+                strTableName = If(Me.GetType.Namespace = "ObtaNex", "TDS_NonResidentTDSTransaction_" & cboFY.Text, "TDSForm144_NonResidentTDSTransaction_" & cboFY.Text.Replace("-", "_"))
                 If CheckTableExist(strTableName) Then
-                    strQuery = "Select Distinct DudecteePAN as PAN From " & strTableName & " Where AssesseeNo =" & ln206AssesseeNo.ToString +
+                    strQuery = "Select Distinct DudecteePAN as PAN From " & QuarterRows(strTableName, "PAN As DudecteePAN", "Q4") & " Where AssesseeNo =" & ln206AssesseeNo.ToString +
                         " And DudecteePAN NOT IN ('PANAPPLIED','PANINVALID','','PANNOTAVBL') " &
                         " And DudecteePAN Not IN( Select Distinct PAN From TDS_DeducteeDetails206AB Where AssesseeNo = " & ln206AssesseeNo & ")"
                     DT = Connect.GetTable(strQuery)
@@ -548,9 +548,9 @@ ErrHandler:
                     DT2.AcceptChanges()
                 End If
             Case "27EQ"
-                strTableName = "TDS_Form27EQTCS_" & cboFY.Text.Replace("-", "_") & "_Q1"
+                strTableName = If(Me.GetType.Namespace = "ObtaNex", "TDS_NonSalaryTCSTransaction_" & cboFY.Text, "TDSForm143_NonSalaryTCSTransaction_" & cboFY.Text.Replace("-", "_"))
                 If CheckTableExist(strTableName) Then
-                    strQuery = "Select Distinct PartyPAN as PAN From " & strTableName & " Where AssesseeNo =" & ln206AssesseeNo.ToString +
+                    strQuery = "Select Distinct PartyPAN as PAN From " & QuarterRows(strTableName, "PAN As PartyPAN", "Q1") & " Where AssesseeNo =" & ln206AssesseeNo.ToString +
                         " And PartyPAN NOT IN ('PANAPPLIED','PANINVALID','','PANNOTAVBL') " &
                         " And PartyPAN Not IN( Select Distinct PAN From TDS_DeducteeDetails206AB Where AssesseeNo = " & ln206AssesseeNo & ")"
                     DT = Connect.GetTable(strQuery)
@@ -559,9 +559,9 @@ ErrHandler:
                     DT2.AcceptChanges()
                 End If
 
-                strTableName = "TDS_Form27EQTCS_" & cboFY.Text.Replace("-", "_") & "_Q2"
+                strTableName = If(Me.GetType.Namespace = "ObtaNex", "TDS_NonSalaryTCSTransaction_" & cboFY.Text, "TDSForm143_NonSalaryTCSTransaction_" & cboFY.Text.Replace("-", "_"))
                 If CheckTableExist(strTableName) Then
-                    strQuery = "Select Distinct PartyPAN as PAN From " & strTableName & " Where AssesseeNo =" & ln206AssesseeNo.ToString +
+                    strQuery = "Select Distinct PartyPAN as PAN From " & QuarterRows(strTableName, "PAN As PartyPAN", "Q2") & " Where AssesseeNo =" & ln206AssesseeNo.ToString +
                         " And PartyPAN NOT IN ('PANAPPLIED','PANINVALID','','PANNOTAVBL') " &
                         " And PartyPAN Not IN( Select Distinct PAN From TDS_DeducteeDetails206AB Where AssesseeNo = " & ln206AssesseeNo & ")"
                     DT = Connect.GetTable(strQuery)
@@ -570,9 +570,9 @@ ErrHandler:
                     DT2.AcceptChanges()
                 End If
 
-                strTableName = "TDS_Form27EQTCS_" & cboFY.Text.Replace("-", "_") & "_Q3"
+                strTableName = If(Me.GetType.Namespace = "ObtaNex", "TDS_NonSalaryTCSTransaction_" & cboFY.Text, "TDSForm143_NonSalaryTCSTransaction_" & cboFY.Text.Replace("-", "_"))
                 If CheckTableExist(strTableName) Then
-                    strQuery = "Select Distinct PartyPAN as PAN From " & strTableName & " Where AssesseeNo =" & ln206AssesseeNo.ToString +
+                    strQuery = "Select Distinct PartyPAN as PAN From " & QuarterRows(strTableName, "PAN As PartyPAN", "Q3") & " Where AssesseeNo =" & ln206AssesseeNo.ToString +
                         " And PartyPAN NOT IN ('PANAPPLIED','PANINVALID','','PANNOTAVBL') " &
                         " And PartyPAN Not IN( Select Distinct PAN From TDS_DeducteeDetails206AB Where AssesseeNo = " & ln206AssesseeNo & ")"
                     DT = Connect.GetTable(strQuery)
@@ -581,9 +581,9 @@ ErrHandler:
                     DT2.AcceptChanges()
                 End If
 
-                strTableName = "TDS_Form27EQTCS_" & cboFY.Text.Replace("-", "_") & "_Q4"
+                strTableName = If(Me.GetType.Namespace = "ObtaNex", "TDS_NonSalaryTCSTransaction_" & cboFY.Text, "TDSForm143_NonSalaryTCSTransaction_" & cboFY.Text.Replace("-", "_"))
                 If CheckTableExist(strTableName) Then
-                    strQuery = "Select Distinct PartyPAN as PAN From " & strTableName & " Where AssesseeNo =" & ln206AssesseeNo.ToString +
+                    strQuery = "Select Distinct PartyPAN as PAN From " & QuarterRows(strTableName, "PAN As PartyPAN", "Q4") & " Where AssesseeNo =" & ln206AssesseeNo.ToString +
                         " And PartyPAN NOT IN ('PANAPPLIED','PANINVALID','','PANNOTAVBL') " &
                         " And PartyPAN Not IN( Select Distinct PAN From TDS_DeducteeDetails206AB Where AssesseeNo = " & ln206AssesseeNo & ")"
                     DT = Connect.GetTable(strQuery)
@@ -622,6 +622,14 @@ ErrHandler:
 
         ShowMessage("Data Filled Successfully from Form " & cboFormNo.Text & " and FY " & cboFY.Text)
     End Sub
+
+    ''' <summary>
+    ''' One quarter's rows of the year table a return form saves (001's Forms 138/140/143/144, 006's
+    ''' 24Q/26Q/27EQ/27Q with the year as shown), its PAN under the column name the statement reads.
+    ''' </summary>
+    Private Function QuarterRows(ByVal strTableName As String, ByVal strPAN As String, ByVal strQuarter As String) As String
+        Return "(Select AssesseeNo, " & strPAN & " From " & If(blnIsMySql, "`" & strTableName & "`", "[" & strTableName & "]") & " Where Quarter = '" & strQuarter & "') T"
+    End Function
     Private Sub btnImportTabDelimitedFile_Click(sender As Object, e As EventArgs) Handles btnImportTabDelimitedFile.Click
         If cboFY.Text = "" Or cboFormNo.Text = "" Then
             cboFormNo.Focus()

@@ -168,6 +168,7 @@ CREATE TABLE IF NOT EXISTS TDS_DeducteeDetails206AB (
   FormNo text NULL,
   LoginID text NULL,
   LoginPassword text NULL,
+  opt206AB text NULL,
   PAN text NULL,
   PANDate text NULL,
   VerifiedDate text NULL,
