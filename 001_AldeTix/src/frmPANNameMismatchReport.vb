@@ -40,15 +40,13 @@ Public Class frmPANNameMismatchReport
         ' Doubling single quotes keeps the return type inside its SQL string literal, e.g. O'B
         ' becomes O''B.
         Dim strReturnType As String = Me.lblReturnType.Text.Replace("'", "''")
-        Dim strQuarter As String = Me.lblQuarter.Text.Replace("'", "''")
 
-        ' The returns save a year's rows in one table, e.g. FY "2014-2015" gives
-        ' TDSForm140_NonSalaryTDSTransaction_2014_2015, read here for the quarter in lblQuarter
-        ' under the column names below. Any other form text leaves StrSql empty, so no
+        ' Table names are built from the year and quarter, e.g. FY "2014-2015" with quarter "Q1"
+        ' gives TDS140_Form26QTDS_2014_2015_Q1. Any other form text leaves StrSql empty, so no
         ' query runs and the grid is bound to an empty table.
         Select Case lblForm.Text
             Case "26Q"
-                strTable = "(Select ID, ID As SrNo, AssesseeNo, ReturnType, PAN As DudecteePAN, DeducteeName As DudecteeName From TDSForm140_NonSalaryTDSTransaction_" & lblFY.Text.Replace("-", "_") & " Where Quarter = '" & strQuarter & "') T"
+                strTable = "TDS140_Form26QTDS_" & lblFY.Text.Replace("-", "_") & "_" & lblQuarter.Text
                 ' Both PANs are trimmed so padded values still join. The reserved PAN placeholders
                 ' are kept out of both sides.
                 StrSql = "Select A.ID,A.SrNo,A.DudecteePAN as PAN1,A.DudecteeName as Name1, B.PAN,PANVerified,B.DeducteeName as Name2 From " & _
@@ -57,17 +55,17 @@ Public Class frmPANNameMismatchReport
                     " Left Join (Select PAN,PANVerified,DeducteeName From " & strTableCheck & " Where FormNo = '26Q' and AssesseeNo =" & strAssesseeNo & " And PAN NOT IN ('PANNOTAVBL','PANINVALID','PANAPPLIED') ) as B On RTRIM(LTRIM(A.DudecteePAN)) =RTRIM( LTRIM(B.PAN))    Order by A.ID"
 
             Case "24Q"    'Salary
-                ' The salary rows are the year's, e.g. TDS_AnnualSalaryTDSTransactionNew_2014_2015 (the
-                ' Q4 annexure), with no quarter.
+                ' The salary table is per year only, e.g. TDS_Form24QSalary_2014_2015, with no
+                ' quarter suffix.
                 If Me.lblType.Text = "Salary" Then
-                    strTable = "(Select ID, ID As SrNo, AssesseeNo, ReturnType, PAN, EmployeeName From TDS_AnnualSalaryTDSTransactionNew_" & lblFY.Text.Replace("-", "_") & ") T"
+                    strTable = "TDS_Form24QSalary_" & lblFY.Text.Replace("-", "_")
                     StrSql = "Select A.ID,A.SrNo,A.PAN as PAN1 ,A.EmployeeName as Name1, B.PAN,PANVerified,B.DeducteeName as Name2 From " & _
                         " (SELECT ID,SrNo,PAN,EmployeeName FROM " & strTable & "  WHERE (AssesseeNo =" & strAssesseeNo & _
                         " And ReturnType = '" & strReturnType & "') AND PAN NOT IN ('PANNOTAVBL','PANINVALID','PANAPPLIED') ) as A " & _
                         " Left Join (Select PAN,PANVerified,DeducteeName From " & strTableCheck & "  Where FormNo = '24Q' and AssesseeNo   =" & strAssesseeNo & " And PAN NOT IN ('PANNOTAVBL','PANINVALID','PANAPPLIED') ) as B On RTRIM(LTRIM(A.PAN)) = RTRIM(LTrim(B.PAN) )     Order by A.ID"
 
                 Else
-                    strTable = "(Select ID, ID As SrNo, AssesseeNo, ReturnType, PAN, EmployeeName From TDSForm138_SalaryTDSTransaction_" & lblFY.Text.Replace("-", "_") & " Where Quarter = '" & strQuarter & "') T"
+                    strTable = "TDS138_Form24QTDS_" & lblFY.Text.Replace("-", "_") & "_" & lblQuarter.Text
                     StrSql = "Select A.ID,A.SrNo,A.PAN as PAN1 ,A.EmployeeName as Name1, B.PAN,PANVerified,B.DeducteeName as Name2 From " & _
                            " (SELECT ID,SrNo,PAN,EmployeeName FROM " & strTable & "  WHERE (AssesseeNo =" & strAssesseeNo & _
                            " And ReturnType = '" & strReturnType & "') AND PAN NOT IN ('PANNOTAVBL','PANINVALID','PANAPPLIED') ) as A " & _
@@ -76,14 +74,14 @@ Public Class frmPANNameMismatchReport
                 End If
 
             Case "27EQ"
-                strTable = "(Select ID, ID As SrNo, AssesseeNo, ReturnType, PAN As PartyPAN, DeducteeName As PartyName From TDSForm143_NonSalaryTCSTransaction_" & lblFY.Text.Replace("-", "_") & " Where Quarter = '" & strQuarter & "') T"
+                strTable = "TDS143_Form27EQTCS_" & lblFY.Text.Replace("-", "_") & "_" & lblQuarter.Text
                 StrSql = "Select A.ID,A.SrNo,A.PartyPAN as PAN1,A.PartyName as Name1, B.PAN,PANVerified,B.DeducteeName as Name2 From " & _
                        " (SELECT ID,SrNo,PartyPAN,PartyName FROM " & strTable & "  WHERE (AssesseeNo =" & strAssesseeNo & _
                        " And ReturnType = '" & strReturnType & "') AND PartyPAN NOT IN ('PANNOTAVBL','PANINVALID','PANAPPLIED') ) as A " & _
                        " Left Join (Select PAN,PANVerified,DeducteeName From " & strTableCheck & " Where FormNo = '27EQ' and AssesseeNo   =" & strAssesseeNo & "  And PAN NOT IN ('PANNOTAVBL','PANINVALID','PANAPPLIED')) as B On RTRIM(LTrim(A.PartyPAN)) =RTRIM( LTrim(B.PAN) )    Order by A.ID"
 
             Case "27Q"
-                strTable = "(Select ID, ID As SrNo, AssesseeNo, ReturnType, PAN As DudecteePAN, DeducteeName As DudecteeName From TDSForm144_NonResidentTDSTransaction_" & lblFY.Text.Replace("-", "_") & " Where Quarter = '" & strQuarter & "') T"
+                strTable = "TDS144_Form27QTDS_" & lblFY.Text.Replace("-", "_") & "_" & lblQuarter.Text
                 StrSql = "Select A.ID,A.SrNo,A.DudecteePAN as PAN1,A.DudecteeName as Name1, B.PAN,PANVerified,B.DeducteeName as Name2 From " & _
                       " (SELECT ID,SrNo,DudecteePAN,DudecteeName FROM " & strTable & "  WHERE (AssesseeNo =" & strAssesseeNo & _
                       " And ReturnType = '" & strReturnType & "') AND DudecteePAN NOT IN ('PANNOTAVBL','PANINVALID','PANAPPLIED') ) as A " & _
@@ -147,7 +145,7 @@ Public Class frmPANNameMismatchReport
         Select Case lblForm.Text
             Case "26Q"
 
-                strTable = "(Select ID, ID As SrNo, AssesseeNo, ReturnType, PAN As DudecteePAN, DeducteeName As DudecteeName From TDSForm140_NonSalaryTDSTransaction_" & lblFY.Text.Replace("-", "_") & " Where Quarter = '" & strQuarter & "') T"
+                strTable = "TDS140_Form26QTDS_" & lblFY.Text.Replace("-", "_") & "_" & lblQuarter.Text
                 StrSql = "Select SrNo,DudecteePAN as PAN1,DudecteeName as Name1" & _
                       " FROM " & strTable & "  WHERE (AssesseeNo =" & strAssesseeNo & _
                       " And ReturnType = '" & strReturnType & "') " & _
@@ -155,14 +153,14 @@ Public Class frmPANNameMismatchReport
 
             Case "24Q"    'Salary
                 If Me.lblType.Text = "Salary" Then
-                    strTable = "(Select ID, ID As SrNo, AssesseeNo, ReturnType, PAN, EmployeeName From TDS_AnnualSalaryTDSTransactionNew_" & lblFY.Text.Replace("-", "_") & ") T"
+                    strTable = "TDS_Form24QSalary_" & lblFY.Text.Replace("-", "_")
                     StrSql = "Select SrNo,PAN as PAN1,EmployeeName as Name1" & _
                          " FROM " & strTable & "  WHERE (AssesseeNo =" & strAssesseeNo & _
                          " And ReturnType = '" & strReturnType & "') " & _
                          " AND PAN NOT IN (Select Distinct PAN From " & strTableCheck & " Where FormNo = '24Q' and AssesseeNo   =" & strAssesseeNo & " ) AND PAN NOT IN ('PANNOTAVBL','PANINVALID','PANAPPLIED')  "
 
                 Else
-                    strTable = "(Select ID, ID As SrNo, AssesseeNo, ReturnType, PAN, EmployeeName From TDSForm138_SalaryTDSTransaction_" & lblFY.Text.Replace("-", "_") & " Where Quarter = '" & strQuarter & "') T"
+                    strTable = "TDS138_Form24QTDS_" & lblFY.Text.Replace("-", "_") & "_" & lblQuarter.Text
                     StrSql = "Select SrNo,PAN as PAN1,EmployeeName as Name1" & _
                         " FROM " & strTable & "  WHERE (AssesseeNo =" & strAssesseeNo & _
                         " And ReturnType = '" & strReturnType & "') " & _
@@ -171,14 +169,14 @@ Public Class frmPANNameMismatchReport
                 End If
 
             Case "27EQ"
-                strTable = "(Select ID, ID As SrNo, AssesseeNo, ReturnType, PAN As PartyPAN, DeducteeName As PartyName From TDSForm143_NonSalaryTCSTransaction_" & lblFY.Text.Replace("-", "_") & " Where Quarter = '" & strQuarter & "') T"
+                strTable = "TDS143_Form27EQTCS_" & lblFY.Text.Replace("-", "_") & "_" & lblQuarter.Text
                 StrSql = "Select SrNo,PartyPAN as PAN1,PartyName as Name1" & _
                      " FROM " & strTable & "  WHERE (AssesseeNo =" & strAssesseeNo & _
                      " And ReturnType = '" & strReturnType & "') " & _
                      " AND PartyPAN NOT IN (Select Distinct PAN From " & strTableCheck & " Where FormNo = '27EQ' and AssesseeNo   =" & strAssesseeNo & " ) AND PartyPAN NOT IN ('PANNOTAVBL','PANINVALID','PANAPPLIED')   "
 
             Case "27Q"
-                strTable = "(Select ID, ID As SrNo, AssesseeNo, ReturnType, PAN As DudecteePAN, DeducteeName As DudecteeName From TDSForm144_NonResidentTDSTransaction_" & lblFY.Text.Replace("-", "_") & " Where Quarter = '" & strQuarter & "') T"
+                strTable = "TDS144_Form27QTDS_" & lblFY.Text.Replace("-", "_") & "_" & lblQuarter.Text
                 StrSql = "Select SrNo,DudecteePAN as PAN1,DudecteeName as Name1" & _
                      " FROM " & strTable & "  WHERE (AssesseeNo =" & strAssesseeNo & _
                      " And ReturnType = '" & strReturnType & "') " & _

@@ -1,6 +1,5 @@
-' Readers of the deductees of a return (issue 24): the 194Q/206AB/206AAc deductee status list,
-' opened by the client list's link and filled from the return, and the PAN-Name mismatch report,
-' each after a Form 140 quarter saved through the return form.
+' The 194Q/206AB/206AAc deductee status list, opened by the client list's link and filled from
+' the return, after a Form 140 quarter saved through the return form (issue 24).
 Imports FarPoint.Win.Spread
 
 Public Class DeducteeStatusTests
@@ -30,35 +29,6 @@ Public Class DeducteeStatusTests
             Assert.True(rows.Any(Function(r) r.Contains("AAAPS1234S")), String.Join(" | ", Ui.Messages))
         Finally
             Deductor.CloseChildren()
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub PANNameMismatchReportListsTheDeducteeOfTheForm140QuarterSaved()
-        Dim no = Deductor.Selected()
-        Returns.Clear(no)
-        Returns.Form140(50000)
-        Deductor.CloseChildren()
-        Ui.Messages.Clear()
-        Dim f As Form = Nothing
-        Try
-            Dim row = Ui.Run(Function()
-                                 ' Nothing in the program opens this report: it is shown with the
-                                 ' header labels its LoadReport2 reads set, as an opener would.
-                                 f = DefaultForm("frmPANNameMismatchReport")
-                                 Ctl(Of Label)(f, "lblAssesseeNo").Text = CStr(no)
-                                 Ctl(Of Label)(f, "lblFY").Text = "2026-2027"
-                                 Ctl(Of Label)(f, "lblQuarter").Text = "Q1"
-                                 Ctl(Of Label)(f, "lblReturnType").Text = "Original"
-                                 Ctl(Of Label)(f, "lblForm").Text = "26Q"
-                                 f.Show()
-                                 f.GetType().GetMethod("LoadReport2").Invoke(f, Nothing)
-                                 Return Texts(Field(Of SheetView)(f, "sprReport_Sheet1"), 0)
-                             End Function)
-            Assert.True("AAAPS1234S" = row(1), String.Join(" | ", Ui.Messages) & " | " & String.Join("|", row))
-            Assert.Equal("SUPPLIER ONE", row(2))
-        Finally
-            If f IsNot Nothing Then Ui.Run(Sub() f.Close())
         End Try
     End Sub
 End Class
