@@ -51,7 +51,7 @@ Partial Public Class frmForm123_12BABulk
         Dim intMySqlDetailsLinkId As Integer
 
         ' Both branches follow the same steps. They differ in the connection used, in identifier
-        ' quoting (brackets for SQL Server, none for MySQL) and in the 24Q table name prefix. The
+        ' quoting (brackets for SQL Server, none for MySQL) and in 006's table name (the year with "-" or "_"). The
         ' deletes and inserts run as separate commands with no transaction, so an error part way
         ' keeps the deletes and every employee already written.
         If blnIsMySql = False Then
@@ -89,10 +89,11 @@ Partial Public Class frmForm123_12BABulk
 
 
                 ' Hyphens in the FY text become underscores so the year can be part of a table
-                ' name. FY text "A-B" gives the table TDS138_Form24QSalaryNew_A_B.
+                ' name. The Q4 return's salary year is the table its annual salary computation saves:
+                ' FY text "A-B" gives TDS_AnnualSalaryTDSTransactionNew_A_B (006: TDS_AnnualSalaryTDSTransaction_A-B).
                 strTaxYear = txtFY.Text.Replace("-", "_")
 
-                strTableName = "TDS138_Form24QSalaryNew_" & strTaxYear
+                strTableName = If(Me.GetType.Namespace = "ObtaNex", "TDS_AnnualSalaryTDSTransaction_" & txtFY.Text, "TDS_AnnualSalaryTDSTransactionNew_" & strTaxYear)
 
                 ' When the year's 24Q table does not exist, nothing is imported and no message is
                 ' shown. The deletes above have already run.
@@ -110,9 +111,9 @@ Partial Public Class frmForm123_12BABulk
                     adpNew.Fill(tblNew)
 
                     ' The table name is concatenated because identifiers cannot be parameters.
-                    ' Only Original returns are read, and ordering by SrNo makes the new master
-                    ' SrNo follow the return's row order.
-                    strSql = "Select PAN ,EmployeeName, CurrEmplrTaxableIncome  ,CurrEmplrTDS , SalaryA , SalaryB, SalaryC, Designation  From [" & strTableName & "]" & " Where AssesseeNo = @AssesseeNo" & " And ReturnType = 'Original' " & " Order By SrNo"
+                    ' Only Original returns are read, and ordering by ID makes the new master
+                    ' SrNo follow the return's row order. The columns keep their 24Q names by aliases.
+                    strSql = "Select PAN ,EmployeeName, CurrEmplrTaxableAmt As CurrEmplrTaxableIncome  ,TDSCurrEmployer As CurrEmplrTDS , SalaryAndAllow As SalaryA , Perquisites As SalaryB, ProfitInLieu As SalaryC, Designation  From [" & strTableName & "]" & " Where AssesseeNo = @AssesseeNo" & " And ReturnType = 'Original' " & " Order By ID"
                     tbl = New DataTable
                     adp = New SqlDataAdapter(strSql, cnTPTDS)
                     adp.SelectCommand.Parameters.AddWithValue("@AssesseeNo", Val(lblAssesseeNo.Text))
@@ -347,9 +348,10 @@ Partial Public Class frmForm123_12BABulk
                 sprPerquisitesMaster_Sheet1.RowCount = 0
                 sprPerquisitesMaster_Sheet1.RowCount = 10
 
-                ' The MySQL 24Q table name is TDS_Form24QSalaryNew_ followed by the FY with
-                ' hyphens turned into underscores. FY "A-B" gives TDS_Form24QSalaryNew_A_B.
-                strTableName = "TDS_Form24QSalaryNew_" & txtFY.Text.Replace("-", "_")
+                ' The MySQL table is the annual salary computation's, followed by the FY with
+                ' hyphens turned into underscores. FY "A-B" gives TDS_AnnualSalaryTDSTransactionNew_A_B
+                ' (006: TDS_AnnualSalaryTDSTransaction_A_B).
+                strTableName = If(Me.GetType.Namespace = "ObtaNex", "TDS_AnnualSalaryTDSTransaction_", "TDS_AnnualSalaryTDSTransactionNew_") & txtFY.Text.Replace("-", "_")
 
                 If CheckTableExist(strTableName) = True Then
 
@@ -362,9 +364,9 @@ Partial Public Class frmForm123_12BABulk
                     adpMySqlNew.SelectCommand.Parameters.AddWithValue("@FY", txtFY.Text)
                     adpMySqlNew.Fill(tblMySqlNew)
 
-                    ' Only Original returns, in SrNo order. The new master SrNo follows this
+                    ' Only Original returns, in ID order. The new master SrNo follows this
                     ' order.
-                    strSql = "Select PAN ,EmployeeName, CurrEmplrTaxableIncome  ,CurrEmplrTDS , SalaryA , SalaryB, SalaryC, Designation  From " & strTableName & " Where AssesseeNo = @AssesseeNo" & " And ReturnType = 'Original' " & " Order By SrNo"
+                    strSql = "Select PAN ,EmployeeName, CurrEmplrTaxableAmt As CurrEmplrTaxableIncome  ,TDSCurrEmployer As CurrEmplrTDS , SalaryAndAllow As SalaryA , Perquisites As SalaryB, ProfitInLieu As SalaryC, Designation  From " & strTableName & " Where AssesseeNo = @AssesseeNo" & " And ReturnType = 'Original' " & " Order By ID"
                     tblMySql = New DataTable
                     adpMySql = New MySqlDataAdapter(strSql, cnTPTDSMySql)
                     adpMySql.SelectCommand.Parameters.AddWithValue("@AssesseeNo", Val(lblAssesseeNo.Text))

@@ -8,7 +8,7 @@ Partial Public Class frmForm130_16
 
 
     ''' <summary>
-    ''' Rebuilds the Part B certificate for one employee from the prior-year Q4 salary table. It
+    ''' Rebuilds the Part B certificate for one employee from the year's Q4 salary annexure. It
     ''' covers the Part B row, its Chapter VI-A details and its section 10 details, each deleted and
     ''' then written again. dblTDSDeducted feeds only BalanceRefund.
     ''' </summary>
@@ -25,16 +25,22 @@ Partial Public Class frmForm130_16
 
         Dim cntRecNo As Long, dblTotalNonCashVal As Double = 0
         Dim PrevAy As String
-        ' AY text "2025-2026" gives PrevAy "2024-2025" and the source table
-        ' TDS_Form24QSalaryNew_2024_2025. Only the first four characters of the AY are read.
-        PrevAy = CStr(Val(txtAY.Text.Substring(0, 4)) - 1) + "-" + txtAY.Text.Substring(0, 4)
-        str16SalDetailsOLD = "TDS_Form24QSalaryNew_" + PrevAy.Replace("-", "_")
-        'TDS_Form24QSalaryNew_2020_2021
+        ' txtAY holds the year chosen in the client list (Load), the year whose Q4 salary annexure
+        ' the certificate takes: "2026-2027" reads TDS_AnnualSalaryTDSTransactionNew_2026_2027.
+        PrevAy = txtAY.Text
+        str16SalDetailsOLD = "TDS_AnnualSalaryTDSTransactionNew_" + PrevAy.Replace("-", "_")
 
         If Not TaxPro_TDS.CheckTableExist(str16SalDetailsOLD) Then
             MsgBox("No data found for Form 24Q - Quarter-4 for AY present in Form 16")
             Exit Sub
         End If
+        ' The annexure's columns are read below under the 24Q names (as the computation route takes them).
+        str16SalDetailsOLD = "(Select AssesseeNo, ReturnType, UpdationMode, EmployeeName, PAN, OptedNewRegime, ID As SrNo, SalaryAndAllow As SalaryA, Perquisites As SalaryB, " &
+            "ProfitInLieu As SalaryC, PrevEmplrTaxableAmt As PrevEmplrTaxableIncome, TravelConcession10Of5, Gratuity10of10, CommutedPension10of10A, LeaveEncashment10Of10AA, " &
+            "HRA10of13A, OtherSplAllow10of14, OtherSection10Exempt, Allow10, StandDeduction16ia As Ded16ia, EntertainmentTax As Ded16ii, ProfTax As Ded16iii, " &
+            "COALESCE(EntertainmentTax,0)+COALESCE(ProfTax,0)+COALESCE(StandDeduction16ia,0) As TotalDed16, TotalSalaryIncome As IncomeChargeableSalary, HPIncome As HousePropertyIncome, " &
+            "OtherIncome, GrossTotalIncome As GrossIncome, Ded80CCE As Ded80CCEAdmissible, TotalChapVIADeduction As TotalDedVIA, TotalTaxableIncome, TaxOnIncome As IncomeTax, " &
+            "Rebate87A, Surcharge, EduCess, Relief89, TotalTaxPayable As NetTaxPayable, TDSCurrEmployer As CurrEmplrTDS, OtherTDSTCS, TDSPrevEmployer As PrevEmplrTDS From " & str16SalDetailsOLD & ") T"
 
         ' With no option checked, FormType stays empty, and all the deletes and saves below still
         ' run with it.
@@ -267,7 +273,7 @@ Partial Public Class frmForm130_16
             Dim rowChapVI As DataRow
 
             Dim strChapVISec As String = "TDS_ChapVIDetails_" + PrevAy.Replace("-", "_")
-            ' Without the prior-year Chapter VI-A detail table, the summary figures are split
+            ' Without the year's Chapter VI-A detail table, the summary figures are split
             ' instead. Ded80CCEAdmissible fills both 80C and 80CCE, and the rest becomes a single
             ' OTHERS row. For example, TotalDedVIA 200000 with Ded80CCEAdmissible 150000 gives
             ' 150000 under 80C and 80CCE and 50000 as Other.
@@ -623,7 +629,7 @@ Partial Public Class frmForm130_16
             daOtherExempt10 = Connect.GetTable(sqlOtherDed10)
 
             Dim strOtherExemptUnder10 As String = "TDS_UnderSection10Details_" + PrevAy.Replace("-", "_")
-            ' When the prior-year section 10 detail table exists, each of its rows for this salary
+            ' When the year's section 10 detail table exists, each of its rows for this salary
             ' record becomes a detail line. When it has none, or the table is missing, one line
             ' "Other Exempt u/s 10" carries OtherSection10Exempt and has no SectionID.
             If TaxPro_TDS.CheckTableExist(strOtherExemptUnder10) Then

@@ -47,9 +47,10 @@ Partial Public Class frmForm16TRACES
         dblTotRent = 0
         strRcptTable = ""
         ' The financial year is the year before the first four characters of the AY box. With an
-        ' AY box starting "2025", fy is "2024-2025" and the table is TDS_Form24QSalary_2024_2025.
+        ' AY box starting "2025", fy is "2024-2025" and the table is the one the 24Q Q4 annual salary
+        ' computation (F12) saves, TDS_AnnualSalaryTDSTransaction_2024-2025 (on MySQL with "_" for "-").
         fy = Val(txtAY.Text.Substring(0, 4)) - 1 & "-" & txtAY.Text.Substring(0, 4)
-        strTDSRcptTable = "TDS_Form24QSalary_" & fy.Replace("-", "_")
+        strTDSRcptTable = "TDS_AnnualSalaryTDSTransaction_" & IIf(blnIsMySql, fy.Replace("-", "_"), fy)
 
         ' Without the quarter-4 salary table for this year there is nothing to copy, so no
         ' existing certificate rows are deleted.
@@ -57,6 +58,13 @@ Partial Public Class frmForm16TRACES
             MsgBox("No data found for Form 24Q - Quarter-4 for AY present in Form 16")
             Exit Sub
         End If
+        ' Its columns are read below under the salary return's names (totals as the computation adds them).
+        strTDSRcptTable = "(Select *, ID As SrNo, SalaryAndAllow As SalaryA, Perquisites As SalaryB, ProfitInLieu As SalaryC, CurrEmplrTaxableAmt As CurrEmplrTaxableIncome, " &
+            "PrevEmplrTaxableAmt As PrevEmplrTaxableIncome, TotalSalaryIncome As TotalSalary, StandDeduction16ia As Ded16ia, EntertainmentTax As Ded16ii, ProfTax As Ded16iii, " &
+            "COALESCE(EntertainmentTax,0)+COALESCE(ProfTax,0)+COALESCE(StandDeduction16ia,0) As TotalDed16, " &
+            "COALESCE(TotalSalaryIncome,0)-(COALESCE(EntertainmentTax,0)+COALESCE(ProfTax,0)+COALESCE(StandDeduction16ia,0)) As IncomeChargeableSalary, GrossTotalIncome As GrossIncome, " &
+            "DedChapVIA As DedOtherVIA, COALESCE(Ded80CCE,0)+COALESCE(Ded80CCG,0)+COALESCE(DedChapVIA,0) As TotalDedVIA, TaxAfterRebate As IncomeTaxAfterRebate, " &
+            "TaxAfterRelief As NetTaxPayable, TDSPrevEmployer As PrevEmplrTDS From " & IIf(blnIsMySql, strTDSRcptTable, "[" & strTDSRcptTable & "]") & ") T"
 
         ' Existing Part B rows for this PAN and AY are deleted first. The select that follows then
         ' returns an empty table that only supplies the column layout for new rows.
@@ -67,7 +75,7 @@ Partial Public Class frmForm16TRACES
         dtCntr = GetTable(strSelectPartB)
 
         ''FOR CHECKING REVISED RETURN IS EXECUTED OR NOT
-        strAdd = "Select * From " & strTDSRcptTable & "  where AssesseeNo = " & lblAssesseeNo.Text & " And Isnull(UpdationMode,'') Not IN ('Delete','')   And ReturnType = 'Revised' And PAN ='" & EscapeSqlText(strPAN) & "'"
+        strAdd = "Select * From " & strTDSRcptTable & "  where AssesseeNo = " & lblAssesseeNo.Text & " And " & IIf(blnIsMySql, "Ifnull", "Isnull") & "(UpdationMode,'') Not IN ('Delete','')   And ReturnType = 'Revised' And PAN ='" & EscapeSqlText(strPAN) & "'"
 
         ' SQL Server and MySQL need separate reader types, so every lookup below is written once
         ' for each.
@@ -116,7 +124,7 @@ Partial Public Class frmForm16TRACES
         lngTDSSalRecNo = 0
         ' This filter only drops 'Delete'. Rows with a blank or null UpdationMode are kept, unlike
         ' in the revised check above.
-        strSelect = "Select * From " & strTDSRcptTable & "  where AssesseeNo = " & lblAssesseeNo.Text & " And isnull(UpdationMode,'') Not IN ('Delete')   And ReturnType = '" & IIf(blnRev, "Revised", "Original") & "' And PAN ='" & EscapeSqlText(strPAN) & "'"
+        strSelect = "Select * From " & strTDSRcptTable & "  where AssesseeNo = " & lblAssesseeNo.Text & " And " & IIf(blnIsMySql, "Ifnull", "isnull") & "(UpdationMode,'') Not IN ('Delete')   And ReturnType = '" & IIf(blnRev, "Revised", "Original") & "' And PAN ='" & EscapeSqlText(strPAN) & "'"
         dtTDSReceipt = GetTable(strSelect)
         ' One pass is made per non-deleted receipt row for this PAN in the chosen return type.
         While lngTDSSalRecNo < dtTDSReceipt.Rows.Count

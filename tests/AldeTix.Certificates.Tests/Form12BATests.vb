@@ -35,4 +35,25 @@ Public Class Form12BATests
         Assert.True(text.Contains("MANAGER"), text)
         Deductor.CloseChildren()
     End Sub
+
+    ' Filled from Form 138(24Q) Q4: the employee's year as its salary annexure saved it.
+    <Fact>
+    Public Sub Statement_FilledFrom24Q()
+        Dim no = Steps.Selected()
+        Sql("Delete From " & Annual & " Where AssesseeNo=" & no)
+        Dim annexure = SalaryReturns.Annexure("EMPLOYEE FOUR", "AAAPF1234F", 480000)
+        Ui.Run(Sub()
+                   Field(Of FarPoint.Win.Spread.SheetView)(annexure, "sprEntry_Sheet1").Cells(4, 5).Value = 9000
+                   Ctl(Of Button)(annexure, "btnF5").PerformClick()
+               End Sub)
+        Deductor.CloseChildren()
+        Ui.Messages.Clear()
+        Ui.Run(Sub()
+                   Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form12BAToolStripMenuItem").PerformClick()
+                   Ctl(Of Button)(Deductor.Child("frmForm123_12BABulk"), "btnFillForm").PerformClick()
+               End Sub)
+        Assert.Equal({"This will delete the Table and its related details before filling. DO you want to continue?", "Data Imported Successfully from 24Q"}, Ui.Messages)
+        Assert.Equal("480000|9000", CStr(Sql("Select Concat(IncomeSalary, '|', TDSSalary) From TDS_Form123_12BABulkMaster Where AssesseeNo=" & no & " And PAN='AAAPF1234F'")))
+        Deductor.CloseChildren()
+    End Sub
 End Class
