@@ -5,15 +5,7 @@ Public Class SalaryYearTests
     <Fact>
     Public Sub Form16TracesOld_PartBFilledFrom24Q()
         Dim no = NewAssessee()
-        Dim fy = EnterYear()
-        Dim ay = CStr(CInt(fy.Substring(0, 4)) + 1)
-        Dim text = Path.Combine(Path.GetTempPath(), "h6tracesold-" & no & ".txt")
-        File.WriteAllLines(text, {
-            String.Join("^", {"FH", "", "", "ACME EMPLOYER", "1 MAIN ROAD", "", "", "", "", "MAHARASHTRA", "411001", "", "", "AAACA1234A", "PNEA12345A", ay, "", "QRCPT0001",
-                              "CIT (TDS)", "", "", "", "", "", "PUNE", "411001", "", "", "15/06/" & ay}),
-            String.Join("^", {"FT", "1.0", "R SIGNER", "S SIGNER", "DIRECTOR", "PUNE"}),
-            String.Join("^", {"SP", "AAAPE1234E", "EMPLOYEE ONE", "2 SIDE ROAD", "", "", "", "", "900000", "", "", "F", "59800", "59800", "", "QRCPT0004", "", "", "", "", "", "",
-                              "59800", "0510001", "00017", ay & "-01-07", "F", "", "", "", "TRACESOLD1", "6"})})
+        Dim text = TracesFile(no, EnterYear(), "TRACESOLD1")
         ' The older screen (main menu Form 16 TRACES): the TRACES file imported, Part B filled.
         Ui.Run(Sub() Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form16TRACESToolStripMenuItem").PerformClick())
         Dim f = OpenForm("frmForm16TRACES")
@@ -52,7 +44,22 @@ Public Class SalaryYearTests
 
     ' EMPLOYEE ONE's year in the 24Q return: the fourth quarter (from the client list's Q4 label) and
     ' its annual salary computation (F12), saved with F5. Returns the year.
-    Private Shared Function EnterYear() As String
+    ' The TRACES text file as unzipped from the download: header (deductor, AY), trailer
+    ' (signatory), one certificate line per payment (employee, amounts, receipt, challan,
+    ' certificate number, quarter). Returns its path.
+    Friend Shared Function TracesFile(no As String, fy As String, certificate As String) As String
+        Dim ay = CStr(CInt(fy.Substring(0, 4)) + 1)
+        Dim text = Path.Combine(Path.GetTempPath(), "h6traces-" & certificate & "-" & no & ".txt")
+        File.WriteAllLines(text, {
+            String.Join("^", {"FH", "", "", "ACME EMPLOYER", "1 MAIN ROAD", "", "", "", "", "MAHARASHTRA", "411001", "", "", "AAACA1234A", "PNEA12345A", ay, "", "QRCPT0001",
+                              "CIT (TDS)", "", "", "", "", "", "PUNE", "411001", "", "", "15/06/" & ay}),
+            String.Join("^", {"FT", "1.0", "R SIGNER", "S SIGNER", "DIRECTOR", "PUNE"}),
+            String.Join("^", {"SP", "AAAPE1234E", "EMPLOYEE ONE", "2 SIDE ROAD", "", "", "", "", "900000", "", "", "F", "59800", "59800", "", "QRCPT0004", "", "", "", "", "", "",
+                              "59800", "0510001", "00017", ay & "-01-07", "F", "", "", "", certificate, "6"})})
+        Return text
+    End Function
+
+    Friend Shared Function EnterYear() As String
         Dim fy = Ui.Run(Function() Field(Of ComboBox)(List(), "cboFY").Text)
         Dim q4 = SaveQuarter("lbl24Q4_Click", "frmSalaryTDSComputation", 59800,
                              Sub(sheet, year)
