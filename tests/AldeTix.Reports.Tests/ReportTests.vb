@@ -266,7 +266,10 @@ Public Class ReportTests
     <Fact>
     Public Sub ShortDeductionRegisterRowIsSavedForTheDeductorYearAndForm()
         Dim no = Deductor.Selected()
-        Sql("Delete From TDS_ShortDeductionRegister Where AssesseeNo=" & no)
+        ' The form creates the register when it first opens: an earlier run's rows are cleared.
+        If CLng(Sql("Select Count(*) From information_schema.tables Where table_schema=Database() And table_name='TDS_ShortDeductionRegister'")) > 0 Then
+            Sql("Delete From TDS_ShortDeductionRegister Where AssesseeNo=" & no)
+        End If
         Ui.Messages.Clear()
         Try
             Menu("ShortDeductionRegisterToolStripMenuItem")
