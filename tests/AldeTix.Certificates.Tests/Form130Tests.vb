@@ -58,6 +58,8 @@ Public Class Form130Tests
                End Sub)
         Assert.True(Ui.Messages.SequenceEqual({"This will delete all existing generated certificate for the selected criterion and generate the certificate freshly. Do you want to continue?", "Certificate Generate Successfully"}), String.Join(" | ", Ui.Messages))
         Assert.Equal("7000", CStr(Sql("Select TotalTDSDeducted From TDS_TRACES_Certificate_Info_16 Where AssesseeNo=" & no & " And FormType='16New-24Q' And DeducteePAN='AAAPE1234E'")))
+        ' Part B takes the employee's salary from the year's Q4 annexure.
+        Assert.Equal("1500000", CStr(Sql("Select SalaryA From TDS_TRACES_Form_16New_PartB Where AssesseeNo=" & no & " And FormType='16New-24Q' And EmployeePAN='AAAPE1234E'")))
         Deductor.CloseChildren()
     End Sub
 
@@ -92,22 +94,5 @@ Public Class Form130Tests
             Sql("Rename Table " & Annual & "_kept To " & Annual)
             Deductor.CloseChildren()
         End Try
-    End Sub
-
-    ' Part B of the certificate from 24Q takes the employee's salary from the year's Q4 annexure.
-    <Fact>
-    Public Sub CertificateFrom24Q_PartBTakesTheAnnexureSalary()
-        Dim no = Steps.Selected()
-        EnterReturn(no)
-        Ui.Messages.Clear()
-        Ui.Run(Sub()
-                   Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form16FY1819ToolStripMenuItem7").PerformClick()
-                   Dim f = Deductor.Child("frmForm130_16")
-                   Ctl(Of RadioButton)(f, "rad24Q").Checked = True
-                   Ctl(Of Button)(f, "btnGenerateCertificate").PerformClick()
-               End Sub)
-        Assert.Equal({"This will delete all existing generated certificate for the selected criterion and generate the certificate freshly. Do you want to continue?", "Certificate Generate Successfully"}, Ui.Messages)
-        Assert.Equal("1500000", CStr(Sql("Select SalaryA From TDS_TRACES_Form_16New_PartB Where AssesseeNo=" & no & " And FormType='16New-24Q' And EmployeePAN='AAAPE1234E'")))
-        Deductor.CloseChildren()
     End Sub
 End Class

@@ -140,14 +140,9 @@ Public Class ReportTests
     <Fact>
     Public Sub TDSReportFor3CDShowsTheForm140ReturnUnderItsSection()
         Dim no = Deductor.Selected()
-        ' Two 94C rows of Q1 saved through Form 140 and tagged to their challan; the client list
-        ' then ticks the quarter, which the report's status grid takes.
+        ' Two 94C rows of Q1 saved through Form 140 and tagged to their challan, the quarter ticked.
         TaggedChallan(no)
-        Ui.Run(Sub()
-                   Dim list = DefaultForm("frmAssesseeIndex")
-                   Click(Ctl(Of ListView)(list, "lstList"))
-                   Ctl(Of ComboBox)(list, "cboFY").Text = FY
-               End Sub)
+        TickQuarters()
         Ui.Messages.Clear()
         Try
             Menu("TDSReportFor3CDToolStripMenuItem7")
@@ -168,6 +163,15 @@ Public Class ReportTests
         End Try
     End Sub
 
+    ' The client list ticks the quarters saved, which the reports' status grids take.
+    Private Shared Sub TickQuarters()
+        Ui.Run(Sub()
+                   Dim list = DefaultForm("frmAssesseeIndex")
+                   Click(Ctl(Of ListView)(list, "lstList"))
+                   Ctl(Of ComboBox)(list, "cboFY").Text = FY
+               End Sub)
+    End Sub
+
     ''' <summary>Two Form 140 deductee rows saved through the return and a challan prepared for them, its deposit typed into the challan grid and saved.</summary>
     Private Shared Sub TaggedChallan(no As Long)
         Returns.Clear(no)
@@ -181,12 +185,7 @@ Public Class ReportTests
     Public Sub TransactionWiseReportListsEachSavedRowWithItsChallan()
         Dim no = Deductor.Selected()
         TaggedChallan(no)
-        ' The client list ticks the quarter, which the report's status grid takes.
-        Ui.Run(Sub()
-                   Dim list = DefaultForm("frmAssesseeIndex")
-                   Click(Ctl(Of ListView)(list, "lstList"))
-                   Ctl(Of ComboBox)(list, "cboFY").Text = FY
-               End Sub)
+        TickQuarters()
         Ui.Messages.Clear()
         Try
             Menu("ReportsToolStripMenuItem")

@@ -6,29 +6,7 @@ Public Class Form16Tests
     <Fact>
     Public Sub Form16_GeneratedFromThe24QSalaryAnnexureAndPreviewed()
         Dim no = NewAssessee()
-        Dim q4 = SaveQuarter("lbl24Q4_Click", "frmSalaryTDSComputation", 2500,
-                             Sub(sheet, year)
-                                 sheet.Cells(2, 1).Value = "EMPLOYEE ONE"
-                                 sheet.Cells(2, 5).Value = "AAAPE1234E"
-                                 sheet.Cells(0, 1).Value = "15/01/" & year.Substring(5, 4)
-                                 sheet.Cells(1, 1).Value = "15/01/" & year.Substring(5, 4)
-                                 sheet.Cells(4, 1).Value = "192A"
-                                 sheet.Cells(5, 1).Value = 900000
-                                 sheet.Cells(2, 3).Value = 2500
-                             End Sub)
-        Ui.Run(Sub() Click(q4, "btnF12_Click"))
-        Dim annual = OpenForm("frmAnnualSalaryComputationFY1819")
-        Dim fy = Ui.Run(Function() Field(Of Control)(annual, "lblFY").Text)
-        Ui.Run(Sub()
-                   Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(annual, "sprEntry_Sheet1")
-                   sheet.Cells(0, 1).Value = "EMPLOYEE ONE"
-                   sheet.Cells(1, 1).Value = "Others"
-                   sheet.Cells(2, 1).Value = "AAAPE1234E"
-                   sheet.Cells(4, 1).Value = "01/04/" & fy.Substring(0, 4)
-                   sheet.Cells(5, 1).Value = "31/03/" & fy.Substring(5, 4)
-                   sheet.Cells(6, 1).Value = 900000
-                   Click(annual, "btnF5_Click")
-               End Sub)
+        SaveSalaryYear(2500)
         Ui.Messages.Clear()
         Ui.Run(Sub() Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form16FY1819ToolStripMenuItem7").PerformClick())
         Dim f = OpenForm("frmForm16")

@@ -5,7 +5,7 @@ Public Class Form16TracesTests
     Public Sub Form16Traces_PartAImportedAndPartBFilledFrom24Q()
         Dim no = NewAssessee()
         ' The employee's salary for the year, entered in the 24Q return, and the TRACES file.
-        Dim text = SalaryYearTests.TracesFile(no, SalaryYearTests.EnterYear(), "TRACESCERT1")
+        Dim text = TracesFile(no, SaveSalaryYear(59800), "TRACESCERT1")
         Ui.Messages.Clear()
         Ui.Run(Sub() Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form16TRACESFY1819ToolStripMenuItem").PerformClick())
         Dim f = OpenForm("frmForm16TRACESFY1819")
