@@ -45,14 +45,10 @@ Partial Public Class frmTDSCPCQuickLinks
                 ' TDS_ComputationChallan by year and quarter; both are read under the column names
                 ' used below.
                 lblTableName = "(Select AssesseeNo, ReturnType, ChallanID As SrNo, BSRCode As BankBranchCodeReceiptNo, DateOfDeposit As DateOfChallan, ModeOfDeposite As ModeOfDeposit, ChallanNo As ChallanDDOSNo, TotalTaxDeposited From TDS_ComputationChallan Where FY = '" & cboFY.Text & "' And Quarter = '" & cboQuarter.Text & "') C"
-                lblTableName2 = If(Me.GetType.Namespace = "ObtaNex", "TDS_NonSalaryTDSTransaction_" & cboFY.Text, "TDSForm140_NonSalaryTDSTransaction_" & cboFY.Text.Replace("-", "_"))
-
-                ' Existence is checked with the plain name, before any bracket or backtick
-                ' quoting is added.
-                If CheckTableExist(lblTableName2) = False Then
+                lblTableName2 = QuarterRows("26Q")
+                If lblTableName2 Is Nothing Then
                     Exit Sub
                 End If
-                lblTableName2 = "(Select AssesseeNo, ReturnType, PANFlag, TagedChallanID As ChallanRowNo, PAN As DudecteePAN, TotalTDS As TotalTaxDeducted From " & If(blnIsMySql, "`" & lblTableName2 & "`", "[" & lblTableName2 & "]") & " Where Quarter = '" & cboQuarter.Text & "') T"
                 If blnRevised = True Then
                     ' Grouped per challan row and sorted by count, so the first row read is the
                     ' challan used by the most deductee rows. Placeholder PANs and zero-tax rows
@@ -116,12 +112,10 @@ Partial Public Class frmTDSCPCQuickLinks
             Else
                 ' The 27Q return: 001's Form 144 or 006's 27Q year table, challans as for 26Q.
                 lblTableName = "(Select AssesseeNo, ReturnType, ChallanID As SrNo, BSRCode As BankBranchCode, DateOfDeposit As DateOfChallan, ModeOfDeposite As ModeOfDeposit, ChallanNo, TotalTaxDeposited From TDS_ComputationChallan Where FY = '" & cboFY.Text & "' And Quarter = '" & cboQuarter.Text & "') C"
-                lblTableName2 = If(Me.GetType.Namespace = "ObtaNex", "TDS_NonResidentTDSTransaction_" & cboFY.Text, "TDSForm144_NonResidentTDSTransaction_" & cboFY.Text.Replace("-", "_"))
-
-                If CheckTableExist(lblTableName2) = False Then
+                lblTableName2 = QuarterRows("27Q")
+                If lblTableName2 Is Nothing Then
                     Exit Sub
                 End If
-                lblTableName2 = "(Select AssesseeNo, ReturnType, PANFlag, TagedChallanID As ChallanRowNo, PAN As DudecteePAN, TotalTDS As TotalTaxDeducted From " & If(blnIsMySql, "`" & lblTableName2 & "`", "[" & lblTableName2 & "]") & " Where Quarter = '" & cboQuarter.Text & "') T"
                 If blnRevised = True Then
                     lnSQL = "Select ChallanRowNo, Count(ChallanRowNo) from " & lblTableName2 & " Where AssesseeNo = " & lblAssesseeNo.Text & "  And ReturnType ='Revised' And TotalTaxDeducted > 0 And DudecteePAN NOT IN ('PANNOTAVBL','PANINVALID','PANAPPLIED','') And PANFlag='Y' Group By ChallanRowNo  Order by  Count(ChallanRowNo) Desc"
                 Else
@@ -175,12 +169,10 @@ Partial Public Class frmTDSCPCQuickLinks
             Else
                 ' The 24Q return: 001's Form 138 or 006's 24Q year table, challans as for 26Q.
                 lblTableName = "(Select AssesseeNo, ReturnType, ChallanID As SrNo, BSRCode, DateOfDeposit, ModeOfDeposite As Mode, ChallanNo, TotalTaxDeposited From TDS_ComputationChallan Where FY = '" & cboFY.Text & "' And Quarter = '" & cboQuarter.Text & "') C"
-                lblTableName2 = If(Me.GetType.Namespace = "ObtaNex", "TDS_SalaryTDSTransaction_" & cboFY.Text, "TDSForm138_SalaryTDSTransaction_" & cboFY.Text.Replace("-", "_"))
-
-                If CheckTableExist(lblTableName2) = False Then
+                lblTableName2 = QuarterRows("24Q")
+                If lblTableName2 Is Nothing Then
                     Exit Sub
                 End If
-                lblTableName2 = "(Select AssesseeNo, ReturnType, PANFlag, TagedChallanID As ChallanNo, PAN, TotalTDS As TotalTDSDeducted From " & If(blnIsMySql, "`" & lblTableName2 & "`", "[" & lblTableName2 & "]") & " Where Quarter = '" & cboQuarter.Text & "') T"
                 If blnRevised = True Then
                     ' 24Q rows group on ChallanNo and filter on TotalTDSDeducted and PAN, unlike
                     ' the ChallanRowNo, TotalTaxDeducted and DudecteePAN columns of 26Q and 27Q.
@@ -243,12 +235,10 @@ Partial Public Class frmTDSCPCQuickLinks
             Else
                 ' The 27EQ return: 001's Form 143 or 006's 27EQ year table, challans as for 26Q.
                 lblTableName = "(Select AssesseeNo, ReturnType, ChallanID As SrNo, BSRCode As BankBranchCode, DateOfDeposit As DateOfChallan, ModeOfDeposite As ModeOfDeposit, ChallanNo, TotalTaxDeposited From TDS_ComputationChallan Where FY = '" & cboFY.Text & "' And Quarter = '" & cboQuarter.Text & "') C"
-                lblTableName2 = If(Me.GetType.Namespace = "ObtaNex", "TDS_NonSalaryTCSTransaction_" & cboFY.Text, "TDSForm143_NonSalaryTCSTransaction_" & cboFY.Text.Replace("-", "_"))
-
-                If CheckTableExist(lblTableName2) = False Then
+                lblTableName2 = QuarterRows("27EQ")
+                If lblTableName2 Is Nothing Then
                     Exit Sub
                 End If
-                lblTableName2 = "(Select AssesseeNo, ReturnType, PANFlag, TagedChallanID As ChallanRowNo, PAN As PartyPAN, TotalTDS As TotalTaxCollected From " & If(blnIsMySql, "`" & lblTableName2 & "`", "[" & lblTableName2 & "]") & " Where Quarter = '" & cboQuarter.Text & "') T"
                 If blnRevised = True Then
                     lnSQL = "Select ChallanRowNo, Count(ChallanRowNo) from " & lblTableName2 & " Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType ='Revised' And TotalTaxCollected > 0 And PartyPAN NOT IN ('PANNOTAVBL','PANINVALID','PANAPPLIED','') And PANFlag='Y' Group By ChallanRowNo  Order by  Count(ChallanRowNo) Desc"
                 Else

@@ -65,13 +65,9 @@ Partial Public Class frmTDSCPCQuickLinks
         If Me.cboFY.Text < "2013-2014" Then Exit Sub
 
         If Me.cboFormType.Text = "26Q" Then
-            ' The return's rows stand in the year's table (001's Form 140, 006's 26Q form, which
-            ' names it with the year as shown; 27Q, 24Q and 27EQ likewise), tied to their challan
-            ' by TagedChallanID. CheckTableExist gets the bare name; the quarter's rows are then
-            ' read under the column names used below.
-            strTDSTable = If(Me.GetType.Namespace = "ObtaNex", "TDS_NonSalaryTDSTransaction_" & Me.cboFY.Text, "TDSForm140_NonSalaryTDSTransaction_" & Me.cboFY.Text.Replace("-", "_"))
-            If Not CheckTableExist(strTDSTable) Then Exit Sub
-            strTDSTable = "(Select AssesseeNo, ReturnType, PANFlag, TagedChallanID As ChallanRowNo, PAN As DudecteePAN, TotalTDS As TotalTaxDeducted From " & If(blnIsMySql, "`" & strTDSTable & "`", "[" & strTDSTable & "]") & " Where Quarter = '" & Me.cboQuarter.Text & "') T"
+            ' The quarter's rows of the return, tied to their challan by TagedChallanID.
+            strTDSTable = QuarterRows("26Q")
+            If strTDSTable Is Nothing Then Exit Sub
             ' Revised returns also require PANFlag='Y'. Unlike the other three forms, 26Q keeps
             ' rows whose amount is zero.
             If blnRevised = True Then
@@ -80,18 +76,16 @@ Partial Public Class frmTDSCPCQuickLinks
                 strSQL = "Select Distinct ChallanRowNo,DudecteePAN as PAN,TotalTaxDeducted as Amount from " & strTDSTable & " Where AssesseeNo = " & Me.lblAssesseeNo.Text & " And ReturnType ='" & IIf(blnRevised = True, "Revised", "Original").ToString & "' And ChallanRowNo = " & Me.lblCNO.Text & " And DudecteePAN NOT IN ('PANNOTAVBL','PANINVALID','PANAPPLIED','') Order By ChallanRowNo,DudecteePAN,TotalTaxDeducted Desc"
             End If
         ElseIf Me.cboFormType.Text = "27Q" Then
-            strTDSTable = If(Me.GetType.Namespace = "ObtaNex", "TDS_NonResidentTDSTransaction_" & Me.cboFY.Text, "TDSForm144_NonResidentTDSTransaction_" & Me.cboFY.Text.Replace("-", "_"))
-            If Not CheckTableExist(strTDSTable) Then Exit Sub
-            strTDSTable = "(Select AssesseeNo, ReturnType, PANFlag, TagedChallanID As ChallanRowNo, PAN As DudecteePAN, TotalTDS As TotalTaxDeducted From " & If(blnIsMySql, "`" & strTDSTable & "`", "[" & strTDSTable & "]") & " Where Quarter = '" & Me.cboQuarter.Text & "') T"
+            strTDSTable = QuarterRows("27Q")
+            If strTDSTable Is Nothing Then Exit Sub
             If blnRevised = True Then
                 strSQL = "Select Distinct ChallanRowNo,DudecteePAN as PAN,TotalTaxDeducted as Amount from " & strTDSTable & " Where AssesseeNo = " & Me.lblAssesseeNo.Text & " And ReturnType ='Revised' And ChallanRowNo = " & Me.lblCNO.Text & " And DudecteePAN NOT IN ('PANNOTAVBL','PANINVALID','PANAPPLIED','') And TotalTaxDeducted > 0 And PANFlag='Y' Order By ChallanRowNo,DudecteePAN,TotalTaxDeducted Desc"
             Else
                 strSQL = "Select Distinct ChallanRowNo,DudecteePAN as PAN,TotalTaxDeducted as Amount from " & strTDSTable & " Where AssesseeNo = " & Me.lblAssesseeNo.Text & " And ReturnType ='Original' And ChallanRowNo = " & Me.lblCNO.Text & " And DudecteePAN NOT IN ('PANNOTAVBL','PANINVALID','PANAPPLIED','') And TotalTaxDeducted > 0 Order By ChallanRowNo,DudecteePAN,TotalTaxDeducted Desc"
             End If
         ElseIf Me.cboFormType.Text = "24Q" Then
-            strTDSTable = If(Me.GetType.Namespace = "ObtaNex", "TDS_SalaryTDSTransaction_" & Me.cboFY.Text, "TDSForm138_SalaryTDSTransaction_" & Me.cboFY.Text.Replace("-", "_"))
-            If Not CheckTableExist(strTDSTable) Then Exit Sub
-            strTDSTable = "(Select AssesseeNo, ReturnType, PANFlag, TagedChallanID As ChallanNo, PAN, TotalTDS As TotalTDSDeducted From " & If(blnIsMySql, "`" & strTDSTable & "`", "[" & strTDSTable & "]") & " Where Quarter = '" & Me.cboQuarter.Text & "') T"
+            strTDSTable = QuarterRows("24Q")
+            If strTDSTable Is Nothing Then Exit Sub
             If blnRevised = True Then
                 ' 24Q rows name the payment column ChallanNo. It is aliased to ChallanRowNo so
                 ' every form returns the same column names.
@@ -100,9 +94,8 @@ Partial Public Class frmTDSCPCQuickLinks
                 strSQL = "Select Distinct ChallanNo as ChallanRowNo,PAN, TotalTDSDeducted as Amount from " & strTDSTable & " Where AssesseeNo = " & Me.lblAssesseeNo.Text & " And ReturnType ='Original' And ChallanNo = " & Me.lblCNO.Text & " And PAN NOT IN ('PANNOTAVBL','PANINVALID','PANAPPLIED','') And TotalTDSDeducted > 0 Order By ChallanNo,PAN,TotalTDSDeducted Desc"
             End If
         ElseIf Me.cboFormType.Text = "27EQ" Then
-            strTDSTable = If(Me.GetType.Namespace = "ObtaNex", "TDS_NonSalaryTCSTransaction_" & Me.cboFY.Text, "TDSForm143_NonSalaryTCSTransaction_" & Me.cboFY.Text.Replace("-", "_"))
-            If Not CheckTableExist(strTDSTable) Then Exit Sub
-            strTDSTable = "(Select AssesseeNo, ReturnType, PANFlag, TagedChallanID As ChallanRowNo, PAN As PartyPAN, TotalTDS As TotalTaxCollected From " & If(blnIsMySql, "`" & strTDSTable & "`", "[" & strTDSTable & "]") & " Where Quarter = '" & Me.cboQuarter.Text & "') T"
+            strTDSTable = QuarterRows("27EQ")
+            If strTDSTable Is Nothing Then Exit Sub
             If blnRevised = True Then
                 strSQL = "Select Distinct ChallanRowNo,PartyPAN as PAN,TotalTaxCollected as Amount from " & strTDSTable & " Where AssesseeNo = " & Me.lblAssesseeNo.Text & " And ReturnType ='Revised' And  ChallanRowNo = " & Me.lblCNO.Text & " And PartyPAN NOT IN ('PANNOTAVBL','PANINVALID','PANAPPLIED','') And TotalTaxCollected > 0 And PANFlag='Y' Order By ChallanRowNo,PartyPAN,TotalTaxCollected Desc"
             Else
@@ -340,4 +333,27 @@ PROC_ERR:
         Resume PROC_EXIT
     End Sub
 
+    ''' <summary>
+    ''' The quarter's rows of the year table that the return of the given form saves (001's Forms
+    ''' 140, 144, 138 and 143; 006's 26Q, 27Q, 24Q and 27EQ forms, which name it with the year as
+    ''' shown), under the column names the statements read; Nothing where that table doesn't stand.
+    ''' </summary>
+    Private Function QuarterRows(ByVal strForm As String) As String
+        Dim strTable As String, strColumns As String = "TagedChallanID As ChallanRowNo, PAN As DudecteePAN, TotalTDS As TotalTaxDeducted"
+        Select Case strForm
+            Case "26Q"
+                strTable = If(Me.GetType.Namespace = "ObtaNex", "TDS_NonSalaryTDSTransaction_" & Me.cboFY.Text, "TDSForm140_NonSalaryTDSTransaction_" & Me.cboFY.Text.Replace("-", "_"))
+            Case "27Q"
+                strTable = If(Me.GetType.Namespace = "ObtaNex", "TDS_NonResidentTDSTransaction_" & Me.cboFY.Text, "TDSForm144_NonResidentTDSTransaction_" & Me.cboFY.Text.Replace("-", "_"))
+            Case "24Q"
+                strTable = If(Me.GetType.Namespace = "ObtaNex", "TDS_SalaryTDSTransaction_" & Me.cboFY.Text, "TDSForm138_SalaryTDSTransaction_" & Me.cboFY.Text.Replace("-", "_"))
+                strColumns = "TagedChallanID As ChallanNo, PAN, TotalTDS As TotalTDSDeducted"
+            Case Else
+                strTable = If(Me.GetType.Namespace = "ObtaNex", "TDS_NonSalaryTCSTransaction_" & Me.cboFY.Text, "TDSForm143_NonSalaryTCSTransaction_" & Me.cboFY.Text.Replace("-", "_"))
+                strColumns = "TagedChallanID As ChallanRowNo, PAN As PartyPAN, TotalTDS As TotalTaxCollected"
+        End Select
+        ' Existence is checked with the plain name, before any bracket or backtick quoting is added.
+        If CheckTableExist(strTable) = False Then Return Nothing
+        Return "(Select AssesseeNo, ReturnType, PANFlag, " & strColumns & " From " & If(blnIsMySql, "`" & strTable & "`", "[" & strTable & "]") & " Where Quarter = '" & Me.cboQuarter.Text & "') T"
+    End Function
 End Class
