@@ -206,6 +206,12 @@ PROC_ERR:
         'Below function is used to load the status
         LoadStatus()
 
+        ' 006's computation tables use lblFY.Text as shown, without replacing the hyphen.
+        strSalaryComputationTable = "TDS_SalaryTDSTransaction_" & lblFY.Text
+        strNonSalaryComputationTable = "TDS_NonSalaryTDSTransaction_" & lblFY.Text
+        strNonResidentComputationTable = "TDS_NonResidentTDSTransaction_" & lblFY.Text
+        strTCSComputationTable = "TDS_NonSalaryTCSTransaction_" & lblFY.Text
+
         ' The return forms keep a year's rows in one table, each row marked with its quarter: 001's
         ' Forms 138/140/144/143 name it with the year's "_", 006's 24Q/26Q/27Q/27EQ forms with the
         ' year as shown. Each quarter is read from it under the column names the statements below
@@ -213,10 +219,10 @@ PROC_ERR:
         ' (TagedChallanID). Form 140 saves a section as its return code ("94C" for 194C), which is
         ' read under the section the report lists.
         If Me.GetType.Namespace = "ObtaNex" Then
-            strYearTable24Q = "TDS_SalaryTDSTransaction_" & lblFY.Text
-            strYearTable26Q = "TDS_NonSalaryTDSTransaction_" & lblFY.Text
-            strYearTable27Q = "TDS_NonResidentTDSTransaction_" & lblFY.Text
-            strYearTable27EQ = "TDS_NonSalaryTCSTransaction_" & lblFY.Text
+            strYearTable24Q = strSalaryComputationTable
+            strYearTable26Q = strNonSalaryComputationTable
+            strYearTable27Q = strNonResidentComputationTable
+            strYearTable27EQ = strTCSComputationTable
         Else
             strYearTable24Q = "TDSForm138_SalaryTDSTransaction_" & lblFY.Text.Replace("-", "_")
             strYearTable26Q = "TDSForm140_NonSalaryTDSTransaction_" & lblFY.Text.Replace("-", "_")
@@ -267,13 +273,6 @@ PROC_ERR:
         strChallanTable27EQ2 = strChallan & strYearTable27EQ & "] Where Quarter = 'Q2')) T"
         strChallanTable27EQ3 = strChallan & strYearTable27EQ & "] Where Quarter = 'Q3')) T"
         strChallanTable27EQ4 = strChallan & strYearTable27EQ & "] Where Quarter = 'Q4')) T"
-
-        ' These names take lblFY.Text as it is, with the hyphen kept, unlike 001's year tables
-        ' above.
-        strSalaryComputationTable = "TDS_SalaryTDSTransaction_" & lblFY.Text
-        strNonSalaryComputationTable = "TDS_NonSalaryTDSTransaction_" & lblFY.Text
-        strNonResidentComputationTable = "TDS_NonResidentTDSTransaction_" & lblFY.Text
-        strTCSComputationTable = "TDS_NonSalaryTCSTransaction_" & lblFY.Text
 
         ' The assessee name is added to whatever caption the form already has.
         Me.Text = Me.Text & "- " & strAssesseeName
