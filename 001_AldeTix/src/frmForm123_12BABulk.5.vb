@@ -48,9 +48,9 @@ Partial Public Class frmForm123_12BABulk
             Connect.RunSql(strSql)
             'Fetch data from Transaction Table
             If TaxPro_TDS.blnIsMySql = False Then
-                strEmployee = "TDS_AnnualSalaryTDSTransactionNew_" & TaxPro_TDS.strTaxYear & "" & ""
+                strEmployee = If(Me.GetType.Namespace = "ObtaNex", "TDS_AnnualSalaryTDSTransaction_" & txtFY.Text, "TDS_AnnualSalaryTDSTransactionNew_" & TaxPro_TDS.strTaxYear & "" & "")
             Else
-                strEmployee = "`TDS_AnnualSalaryTDSTransactionNew_" & TaxPro_TDS.strTaxYear & "`"
+                strEmployee = If(Me.GetType.Namespace = "ObtaNex", "`TDS_AnnualSalaryTDSTransaction_", "`TDS_AnnualSalaryTDSTransactionNew_") & TaxPro_TDS.strTaxYear & "`"
             End If
             If CheckTableExist(strEmployee.Trim("`"c)) = True Then
                 If TaxPro_TDS.blnIsMySql = False Then

@@ -38,7 +38,7 @@ Partial Public Class frmForm16TRACES
         Dim lngMaxRecNo As Long
 
         strFY = CStr(Val(txtAY.Text.Substring(0, 4)) - 1) & "-" & txtAY.Text.Substring(0, 4)
-        strTempTable = "TDS_AnnualSalaryTDSTransaction_" & strFY
+        strTempTable = "TDS_AnnualSalaryTDSTransaction_" & IIf(blnIsMySql, strFY.Replace("-", "_"), strFY)
 
         If CheckTableExist(strTempTable) = False Then
             MsgBox("No data found for Annual Salary Transaction - Quarter-4 in Computation Module for AY present in Form 16", MsgBoxStyle.OkOnly)
@@ -52,7 +52,7 @@ Partial Public Class frmForm16TRACES
         dtPartB = New DataTable
         dtPartB = Connect.GetTable(strSQLQueryPartB)
 
-        strSQLQueryPartB = "Select * From " & strTempTable & "  where AssesseeNo = " & lblAssesseeNo.Text & " And Isnull(UpdationMode,'') Not IN ('Delete','')   And ReturnType = 'Revised' And PAN ='" & strPAN & "'"
+        strSQLQueryPartB = "Select * From " & strTempTable & "  where AssesseeNo = " & lblAssesseeNo.Text & " And " & IIf(blnIsMySql, "Ifnull", "Isnull") & "(UpdationMode,'') Not IN ('Delete','')   And ReturnType = 'Revised' And PAN ='" & strPAN & "'"
         If blnIsMySql = False Then
             Dim rs As SqlDataReader = Connect.GetReader(strSQLQueryPartB)
             If rs.HasRows Then
@@ -73,7 +73,7 @@ Partial Public Class frmForm16TRACES
 
         Dim dtTempTran As DataTable = New DataTable
         lngMaxRecNo = 0
-        strSQLQueryPartB = "Select * From " & strTempTable & " where AssesseeNo = " & lblAssesseeNo.Text & " And Isnull(UpdationMode,'') Not IN ('Delete')   And ReturnType = '" & IIf(bln16IsRevised = True, "Revised", "Original") & "' And PAN ='" & strPAN & "'"
+        strSQLQueryPartB = "Select * From " & strTempTable & " where AssesseeNo = " & lblAssesseeNo.Text & " And " & IIf(blnIsMySql, "Ifnull", "Isnull") & "(UpdationMode,'') Not IN ('Delete')   And ReturnType = '" & IIf(bln16IsRevised = True, "Revised", "Original") & "' And PAN ='" & strPAN & "'"
         dtTempTran = Connect.GetTable(strSQLQueryPartB)
         Do Until lngMaxRecNo >= dtTempTran.Rows.Count
             rsPartB = dtTempTran.Rows(lngMaxRecNo)
@@ -141,7 +141,7 @@ Partial Public Class frmForm16TRACES
             strSQLQueryPartB = "Select * From TDS_TRACES_Form16_Deduction10_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & Strings.Left(txtAY.Text, 4) & "' And  FormType='16'  And DeducteePAN ='" & strPAN & "' And CertificateNo='" & strCertNo & "'"
             dtPartDeduction10 = Connect.GetTable(strSQLQueryPartB)
 
-            strSQLQueryPartB = "SELECT * FROM TDS_TDSOtherSalDetailsComputation WHERE  AssesseeNo=" & lblAssesseeNo.Text & " And PAN ='" & strPAN & "' AND [Section]='10' AND FY='" & strFY & "' And ReturnType = '" & IIf(bln16IsRevised = True, "Revised", "Original") & "'"
+            strSQLQueryPartB = "SELECT * FROM TDS_TDSOtherSalDetailsComputation WHERE  AssesseeNo=" & lblAssesseeNo.Text & " And PAN ='" & strPAN & "' AND Section='10' AND FY='" & strFY & "' And ReturnType = '" & IIf(bln16IsRevised = True, "Revised", "Original") & "'"
             Dim rowDeduction10 As DataRow
             If blnIsMySql = False Then
                 Dim rs As SqlDataReader = Connect.GetReader(strSQLQueryPartB)
@@ -196,7 +196,7 @@ Partial Public Class frmForm16TRACES
                 End If
                 rs.Close()
             End If
-            Connect.UpdateDataSet(strSQLQueryPartB, dtPartDeduction10)
+            Connect.UpdateDataSet("Select * From TDS_TRACES_Form16_Deduction10_Details", dtPartDeduction10)
 
             '** Form 16 Other Income Details
             Dim dtPartOtherIncome As DataTable
@@ -219,7 +219,7 @@ Partial Public Class frmForm16TRACES
                 rowOtherIncome.Item("Amount") = Val(IIf(IsDBNull(rsPartB.Item("OtherIncome")) = True, 0, rsPartB.Item("OtherIncome")))
                 dtPartOtherIncome.Rows.Add(rowOtherIncome)
             Else
-                strSQLQueryPartB = "SELECT * FROM TDS_TDSOtherSalDetailsComputation WHERE  AssesseeNo=" & lblAssesseeNo.Text & " And PAN ='" & strPAN & "' AND [Section]='Other' AND FY='" & strFY & "' And ReturnType = '" & IIf(bln16IsRevised = True, "Revised", "Original") & "'"
+                strSQLQueryPartB = "SELECT * FROM TDS_TDSOtherSalDetailsComputation WHERE  AssesseeNo=" & lblAssesseeNo.Text & " And PAN ='" & strPAN & "' AND Section='Other' AND FY='" & strFY & "' And ReturnType = '" & IIf(bln16IsRevised = True, "Revised", "Original") & "'"
                 If blnIsMySql = False Then
                     Dim rs As SqlDataReader = Connect.GetReader(strSQLQueryPartB)
                     If rs.HasRows = True Then
@@ -274,7 +274,7 @@ Partial Public Class frmForm16TRACES
                     rs.Close()
                 End If
             End If
-            Connect.UpdateDataSet(strSQLQueryPartB, dtPartOtherIncome)
+            Connect.UpdateDataSet("Select * From TDS_TRACES_Form16_Other_Income_Details", dtPartOtherIncome)
 
 
             '** Form 16 Investment Details
@@ -369,11 +369,11 @@ Partial Public Class frmForm16TRACES
                     rs.Close()
                 End If
             End If
-            Connect.UpdateDataSet(strSQLQueryPartB, dtPartInvest)
+            Connect.UpdateDataSet("Select * From TDS_TRACES_Form16_Investment_Details", dtPartInvest)
 
             rowFDR.Item("Gross80CCE") = Round(dblGrossTaxableAmt, 2)
             dtPartB.Rows.Add(rowFDR)
-            Connect.UpdateDataSet(strSQLQueryPartB, dtPartB)
+            Connect.UpdateDataSet("Select * From TDS_TRACES_Form_16_PartB", dtPartB)
 
             '** Form 16 Chapter VI A Deduction Other Than 80C, 80CCC & 80CCD
             Dim dtPartChapVIA As DataTable
@@ -480,7 +480,7 @@ Partial Public Class frmForm16TRACES
                 rowChapVIA.Item("DeductibleAmt") = Round(dblDeductible80CCG, 0)
                 dtPartChapVIA.Rows.Add(rowChapVIA)
             End If
-            Connect.UpdateDataSet(strSQLQueryPartB, dtPartChapVIA)
+            Connect.UpdateDataSet("Select * From TDS_TRACES_Form16_ChapVIA_Details", dtPartChapVIA)
 
             lngMaxRecNo = lngMaxRecNo + 1
         Loop

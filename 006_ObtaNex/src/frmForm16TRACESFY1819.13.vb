@@ -37,7 +37,7 @@ Partial Public Class frmForm16TRACESFY1819
         dTotalAmount = 0
         strTableName = ""
         strLastYearAY = CStr(Val(txtAY.Text.Substring(0, 4)) - 1) + "-" + txtAY.Text.Substring(0, 4)
-        strTableName = "TDS_AnnualSalaryTDSTransactionNew_" & strLastYearAY
+        strTableName = "TDS_AnnualSalaryTDSTransaction_" & IIf(blnIsMySql, strLastYearAY.Replace("-", "_"), strLastYearAY)
 
         If CheckTableExist(strTableName) = False Then
             MsgBox("No data found for Annual Salary Transaction - Quarter-4 in Computation Module for AY present in Form 16")
@@ -76,7 +76,9 @@ Partial Public Class frmForm16TRACESFY1819
         If blnIsMySql = False Then
             strQuery = "Select * From " & strTableName & "  where AssesseeNo = " & lblAssesseeNo.Text & " And Isnull(UpdationMode,'') Not IN ('Delete')   And ReturnType = '" & IIf(blnRevised = True, "Revised", "Original") & "' And LTRIM(RTRIM(PAN)) ='" & strPAN & "'"
         Else
-            strQuery = "Select * From " & strTableName & "  where AssesseeNo = " & lblAssesseeNo.Text & " And Ifnull(UpdationMode,'') Not IN ('Delete')   And ReturnType = '" & IIf(blnRevised = True, "Revised", "Original") & "' And LTRIM(RTRIM(PAN)) ='" & strPAN & "'"
+            ' The computation keeps no section 10 heads, house property income or chapter VIA split: they read 0 or its totals.
+            strQuery = "Select *, 0 As TravelConcession10Of5, 0 As Gratuity10of10, 0 As CommutedPension10of10A, 0 As LeaveEncashment10Of10AA, 0 As HRA10of13A, 0 As OtherSection10Exempt, 0 As HPIncome, " &
+                "DedChapVIA As OtherDedChapVIA, COALESCE(Ded80CCE,0)+COALESCE(Ded80CCG,0)+COALESCE(DedChapVIA,0) As TotalChapVIADeduction From " & strTableName & "  where AssesseeNo = " & lblAssesseeNo.Text & " And Ifnull(UpdationMode,'') Not IN ('Delete')   And ReturnType = '" & IIf(blnRevised = True, "Revised", "Original") & "' And LTRIM(RTRIM(PAN)) ='" & strPAN & "'"
         End If
         dtDeductions = GetTable(strQuery)
         Dim dblDeductionQualifyingAmount As Double

@@ -29,5 +29,13 @@ Public Class Form16TracesTests
         Assert.Equal("900000", CStr(Sql("Select SalaryA From TDS_TRACES_Form_16New_PartB Where AssesseeNo=" & no & " And CertificateNo='TRACESCERT1'")))
         ' less the standard deduction the computation worked out
         Assert.Equal("850000", CStr(Sql("Select IncomeChargeableToSalary From TDS_TRACES_Form_16New_PartB Where AssesseeNo=" & no & " And CertificateNo='TRACESCERT1'")))
+        ' Filled again, from the annual salary computation (F12) itself.
+        Ui.Messages.Clear()
+        Ui.Run(Sub()
+                   Field(Of CheckBox)(f, "chkFillFromComputation").Checked = True
+                   Click(f, "btnFillPartBSelected_Click")
+               End Sub)
+        Assert.Equal({"Part B Filled Successfully for selected employee (provided PAN is Valid)"}, Ui.Messages)
+        Assert.Equal("900000|50000", CStr(Sql("Select Concat(SalaryA, '|', StandardDeduction) From TDS_TRACES_Form_16New_PartB Where AssesseeNo=" & no & " And CertificateNo='TRACESCERT1'")))
     End Sub
 End Class
