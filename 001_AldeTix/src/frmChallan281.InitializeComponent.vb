@@ -1,6 +1,7 @@
 ' Written from the fields that frmChallan281's designer parts declare (none holds an InitializeComponent):
 ' every control the code reaches, by its name, captioned as the printed challan reads; the buttons
-' along the bottom, the rest in the window.
+' along the bottom, the rest in the window. The quarter list holds Q1 to Q4; state and residential
+' status hold the client list's items, whose text Load copies.
 Partial Class frmChallan281
 
     <System.Diagnostics.DebuggerStepThrough()>
@@ -116,6 +117,9 @@ Partial Class frmChallan281
         Me.Label13 = New System.Windows.Forms.Label With {.Name = "Label13", .Text = "Mobile No.", .AutoSize = True}
         Me.txtPhone = New System.Windows.Forms.TextBox With {.Name = "txtPhone", .Width = 160}
         Me.Label12 = New System.Windows.Forms.Label With {.Name = "Label12", .Text = "Tel. No.", .AutoSize = True}
+        Me.cboQuarter.Items.AddRange(New Object() {"Q1", "Q2", "Q3", "Q4"})
+        Me.cboState.Items.AddRange(New Object() {"ANDAMAN AND NICOBAR ISLANDS", "ANDHRA PRADESH", "ARUNACHAL PRADESH", "ASSAM", "BIHAR", "CHANDIGARH", "DADRA AND NAGAR HAVELI", "DAMAN AND DIU", "DELHI", "GOA", "GUJARAT", "HARYANA", "HIMACHAL PRADESH", "JAMMU AND KASHMIR", "KARNATAKA", "KERALA", "LADAKH", "LAKHSWADEEP", "MADHYA PRADESH", "MAHARASHTRA", "MANIPUR", "MEGHALAYA", "MIZORAM", "NAGALAND", "ORISSA", "PONDICHERRY", "PUNJAB", "RAJASTHAN", "SIKKIM", "TAMILNADU", "TELANGANA", "TRIPURA", "UTTAR PRADESH", "WEST BENGAL", "CHHATISHGARH", "UTTARAKHAND", "JHARKHAND", "ODISHA"})
+        Me.cboResStatus.Items.AddRange(New Object() {"Resident", "Non-Resident", "R-NOR"})
         Me.sprList.Sheets.Add(Me.sprList_Sheet1)
         ' The natures of payment (section codes of the returns 138, 140, 143 and 144) that the
         ' custom list ticks and the nature list offers; each text begins and ends with its code,

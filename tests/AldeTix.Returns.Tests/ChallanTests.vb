@@ -45,7 +45,9 @@ Public Class ChallanTests
         Ui.Run(Sub()
                    Dim f = DefaultForm("frmChallan281")
                    Ctl(Of Button)(f, "btnNew").PerformClick()
-                   Ctl(Of ComboBox)(f, "cboQuarter").Text = "Q1"
+                   ' The quarter is picked from the list.
+                   Dim quarter = Ctl(Of ComboBox)(f, "cboQuarter")
+                   quarter.SelectedIndex = quarter.Items.IndexOf("Q1")
                    Ctl(Of RadioButton)(f, "radCompany").Checked = True
                    Dim nature = Ctl(Of ComboBox)(f, "cboNatureOfPayment")
                    nature.SelectedIndex = nature.Items.Cast(Of String)().ToList().FindIndex(Function(i) i.StartsWith("1023"))

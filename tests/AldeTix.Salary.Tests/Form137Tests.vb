@@ -71,4 +71,50 @@ Public Class Form137Tests
         Assert.DoesNotContain(result.Item2, Function(m) m.Contains("Nature of Deduction"))
         Deductor.CloseChildren()
     End Sub
+
+    ' A State and a Central Government statement, category, state, ministry and sub-ministry picked
+    ' from the lists, are saved and reloaded as picked; a Central one without ministry is refused.
+    <Fact>
+    Public Sub Category_IsPickedFromTheListsAndReloaded()
+        Dim no = Deductor.Selected()
+        Sql("Delete From TDS_Form137_24G Where AssesseeNo=" & no)
+        Dim reopen = Function()
+                         Deductor.CloseChildren()
+                         Return Ui.Run(Function()
+                                           Click(Ctl(Of Label)(DefaultForm("frmAssesseeIndex"), "lbl24GApr"))
+                                           Return Child("frmForm137_24G")
+                                       End Function)
+                     End Function
+        Dim pick = Sub(f As Form, name As String, item As String)
+                       Dim c = Ctl(Of ComboBox)(f, name)
+                       c.SelectedIndex = c.Items.IndexOf(item)
+                   End Sub
+        Dim saved = Function(f As Form)
+                        Ctl(Of Button)(f, "btnSave").PerformClick()
+                        Dim errors = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprValidation_Sheet1")
+                        Return Enumerable.Range(0, errors.RowCount).Any(Function(r) errors.Cells(r, 0).Text.Contains("Ministry"))
+                    End Function
+        Dim shown = Function(f As Form) New String() {"cboCategory", "cboDeductorState", "cboMinistry", "cboSubMinistry"}.Select(Function(n) Ctl(Of ComboBox)(f, n).Text).ToArray()
+
+        Dim g = reopen()
+        Ui.Run(Sub()
+                   pick(g, "cboCategory", "State Govt.")
+                   pick(g, "cboDeductorState", "MAHARASHTRA")
+                   saved(g)
+               End Sub)
+        g = reopen()
+        Assert.Equal({"State Govt.", "MAHARASHTRA", "", ""}, Ui.Run(Function() shown(g)))
+        Assert.True(Ui.Run(Function()
+                               pick(g, "cboCategory", "Central Govt.")
+                               Return saved(g)
+                           End Function))
+        Assert.False(Ui.Run(Function()
+                                pick(g, "cboMinistry", "1-Civil")
+                                pick(g, "cboSubMinistry", "Finance")
+                                Return saved(g)
+                            End Function))
+        g = reopen()
+        Assert.Equal({"Central Govt.", "", "1-Civil", "Finance"}, Ui.Run(Function() shown(g)))
+        Deductor.CloseChildren()
+    End Sub
 End Class
