@@ -45,8 +45,7 @@ Partial Public Class frmITR1
 
         Dim Sourcefile As String = Application.StartupPath & "\ITR\ITR1_2016.pdf"
         ' The "-6" suffix makes this the sixth piece, which ExtractAndMergeFormAY2016 appends and
-        ' then deletes. Windows paths ignore case, so that routine's ".PDF" lookup finds this
-        ' ".pdf".
+        ' then deletes.
         Dim Outputfile As String = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "\ITR1_2016-6.pdf"
 
         Dim reader As New iTextSharp.text.pdf.PdfReader(Sourcefile)
@@ -228,7 +227,7 @@ Partial Public Class frmITR1
         ' Pieces 2 to 5 are optional and skipped when absent. The ones present are appended after
         ' piece 1 in number order.
         For k = 2 To 5
-            detailsFileName = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "\ITR1_2015-" & k.ToString & ".PDF"
+            detailsFileName = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "\ITR1_2015-" & k.ToString & ".pdf"
             If File.Exists(detailsFileName) Then
 
                 reader = New iTextSharp.text.pdf.PdfReader(detailsFileName)
@@ -254,7 +253,7 @@ Partial Public Class frmITR1
             ' This runs only after the merged file is closed. The output's "-F" suffix lies
             ' outside 1 to 5, so only the pieces are removed. If an earlier step fails, the pieces
             ' stay on disk.
-            detailsFileName = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "\ITR1_2015-" & k.ToString & ".PDF"
+            detailsFileName = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "\ITR1_2015-" & k.ToString & ".pdf"
             If File.Exists(detailsFileName) Then
                 My.Computer.FileSystem.DeleteFile(detailsFileName)
             End If
@@ -321,7 +320,7 @@ L1:
 
         ' Pieces 2 to 6 are optional. Piece 6 is the file written by PopulateITRAY2016Page6.
         For k = 2 To 6
-            detailsFileName = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "\ITR1_2016-" & k.ToString & ".PDF"
+            detailsFileName = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "\ITR1_2016-" & k.ToString & ".pdf"
             If File.Exists(detailsFileName) Then
 
                 reader = New iTextSharp.text.pdf.PdfReader(detailsFileName)
@@ -346,7 +345,7 @@ L1:
         For k = 1 To 6
             ' This is the same cleanup as the 2015 merge, run over pieces 1 to 6; the "-F" output
             ' is kept.
-            detailsFileName = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "\ITR1_2016-" & k.ToString & ".PDF"
+            detailsFileName = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "\ITR1_2016-" & k.ToString & ".pdf"
             If File.Exists(detailsFileName) Then
                 My.Computer.FileSystem.DeleteFile(detailsFileName)
             End If

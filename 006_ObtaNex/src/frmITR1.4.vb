@@ -351,6 +351,7 @@ L1:
 
         Call LoadScheduleTDS1()
         Call LoadScheduleTDS2()
+        Call LoadScheduleTCS()
 
     End Sub
 

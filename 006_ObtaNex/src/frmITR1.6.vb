@@ -55,7 +55,9 @@ Partial Public Class frmITR1
 
         SaveScheduleTDS2()
 
-        ' The button is enabled again only after all five save calls have returned.
+        SaveScheduleTCS()
+
+        ' The button is enabled again only after all six save calls have returned.
         btnSave.Enabled = True
 
 L0:     Exit Sub

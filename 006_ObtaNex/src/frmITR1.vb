@@ -155,16 +155,16 @@ Partial Public Class frmITR1
         TransferRefund = 6
         Id = 7
     End Enum
+    ' The taxes-paid, TDS and TCS sheets hold the record's ID first (a hidden column), as their
+    ' loads bind the table and as the printed schedules and totals read them.
     Private Enum enmITR1TaxesPaidIT
-        ITNatureOfPayment = 0
-        BSRCode = 1
-        DateOfDeposit = 2
-        ChallanNo = 3
-        TaxPaid = 4
-        Id = 5
+        Id = 0
+        ITNatureOfPayment = 1
+        BSRCode = 2
+        DateOfDeposit = 3
+        ChallanNo = 4
+        TaxPaid = 5
     End Enum
-    ' The two TDS sheets hold the record's ID first (a hidden column), as their loads bind the
-    ' table and as the printed schedules and totals read them.
     Private Enum enmITR1TDS1DeductedBySalary
         Id = 0
         TAN = 1
@@ -183,11 +183,11 @@ Partial Public Class frmITR1
         SpouseAmt = 7
     End Enum
     Private Enum enmITR1TCS
-        TAN = 0
-        CollectorName = 1
-        TaxCollected = 2
-        TCSClaim = 3
-        SpouseAmt = 4
-        Id = 5
+        Id = 0
+        TAN = 1
+        CollectorName = 2
+        TaxCollected = 3
+        TCSClaim = 4
+        SpouseAmt = 5
     End Enum
 End Class

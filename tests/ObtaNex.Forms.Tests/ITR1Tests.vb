@@ -47,3 +47,52 @@ Public Class ITR1TDSTests
         CloseForm("frmITR1")
     End Sub
 End Class
+
+' Job 6 (ITR-1): two taxes-paid and two TCS rows are kept by Save and come back when the return is
+' opened again.
+Public Class ITR1TaxesPaidTests
+    <Fact>
+    Public Sub TaxesPaidAndTCS_AreKept()
+        Dim no = TheAssessee()
+        Dim f = OpenByMenu("ToolStripMenuItem9_Click", "frmITR1")
+        Ui.Run(Sub()
+                   Dim it = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprIT_Sheet1")
+                   Dim tcs = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprTCS_Sheet1")
+                   For r = 0 To 1
+                       it.Cells(r, 1).Text = "Adv. Tax" : it.Cells(r, 2).Text = "639000" & r : it.Cells(r, 3).Text = "15/06/2016" : it.Cells(r, 4).Text = "1234" & r : it.Cells(r, 5).Value = 1000 + r
+                       tcs.Cells(r, 1).Text = "PNET1111" & r & "B" : tcs.Cells(r, 2).Text = "Collector " & r : tcs.Cells(r, 3).Value = 700 : tcs.Cells(r, 4).Value = 600 + r : tcs.Cells(r, 5).Value = 100
+                   Next
+                   Press(f, "btnSave")
+               End Sub)
+        CloseForm("frmITR1")
+        f = OpenByMenu("ToolStripMenuItem9_Click", "frmITR1")
+        Ui.Run(Sub()
+                   Dim it = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprIT_Sheet1")
+                   Dim tcs = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprTCS_Sheet1")
+                   Assert.Equal({"6390000", "6390001", "PNET11110B", "Collector 1"}, {it.Cells(0, 2).Text, it.Cells(1, 2).Text, tcs.Cells(0, 1).Text, tcs.Cells(1, 2).Text})
+                   Assert.Equal({"2001", "1201"}, {Field(Of Control)(f, "txtAdvTotal").Text, Field(Of Control)(f, "txtTotalTCS").Text})
+               End Sub)
+        Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error"))
+        CloseForm("frmITR1")
+    End Sub
+End Class
+
+' Job 6 (ITR-1): the preview merges every page it writes, not page 1 alone.
+Public Class ITR1PrintTests
+    <Fact>
+    Public Sub Preview_MergesAllPages()
+        TheAssessee()
+        Dim f = OpenByMenu("ToolStripMenuItem9_Click", "frmITR1")
+        Dim pdf = Path.Combine(Application.StartupPath, "Temp", SystemInformation.ComputerName, "ITR1_2016-F.pdf")
+        File.Delete(pdf)
+        Ui.Run(Sub()
+                   Field(Of FarPoint.Win.Spread.SheetView)(f, "sprTCS_Sheet1").Cells(0, 1).Text = "PNET22222C"
+                   Click(f, "btnPreview_Click")
+               End Sub)
+        Using doc = UglyToad.PdfPig.PdfDocument.Open(pdf)
+            Assert.Equal(4, doc.NumberOfPages)
+            Assert.Contains("PNET22222C", doc.GetPage(3).Text)
+        End Using
+        CloseForm("frmITR1")
+    End Sub
+End Class
