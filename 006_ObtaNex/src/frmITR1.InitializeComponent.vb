@@ -425,6 +425,18 @@ Partial Class frmITR1
         Me.sprIT.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprIT_Sheet1})
         Me.sprIT.Size = New System.Drawing.Size(900, 220)
         Me.sprIT.Name = "sprIT"
+        Me.sprIT_Sheet1.ColumnCount = 6
+        Me.sprIT_Sheet1.DataAutoHeadings = False
+        Me.sprIT_Sheet1.Columns.Get(0).Label = "ID"
+        Me.sprIT_Sheet1.Columns.Get(1).Label = "Type of Payment"
+        Me.sprIT_Sheet1.Columns.Get(2).Label = "BSR Code"
+        Me.sprIT_Sheet1.Columns.Get(3).Label = "Date of Deposit"
+        Me.sprIT_Sheet1.Columns.Get(4).Label = "Serial Number of Challan"
+        Me.sprIT_Sheet1.Columns.Get(5).Label = "Tax Paid"
+        Me.sprIT_Sheet1.Columns.Get(0).Visible = False
+        Dim PaymentCellType As New FarPoint.Win.Spread.CellType.ComboBoxCellType()
+        PaymentCellType.Items = New String() {"Adv. Tax", "SA Tax"}
+        Me.sprIT_Sheet1.Columns.Get(1).CellType = PaymentCellType
         Me.Label116.AutoSize = True
         Me.Label116.Name = "Label116"
         Me.sprBA.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprBA_Sheet1})
@@ -683,6 +695,15 @@ Partial Class frmITR1
         Me.sprTCS.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprTCS_Sheet1})
         Me.sprTCS.Size = New System.Drawing.Size(900, 220)
         Me.sprTCS.Name = "sprTCS"
+        Me.sprTCS_Sheet1.ColumnCount = 6
+        Me.sprTCS_Sheet1.DataAutoHeadings = False
+        Me.sprTCS_Sheet1.Columns.Get(0).Label = "ID"
+        Me.sprTCS_Sheet1.Columns.Get(1).Label = "TAN of the Collector"
+        Me.sprTCS_Sheet1.Columns.Get(2).Label = "Name of the Collector"
+        Me.sprTCS_Sheet1.Columns.Get(3).Label = "Tax Collected"
+        Me.sprTCS_Sheet1.Columns.Get(4).Label = "Amount claimed this year"
+        Me.sprTCS_Sheet1.Columns.Get(5).Label = "Amount claimed in the hands of spouse"
+        Me.sprTCS_Sheet1.Columns.Get(0).Visible = False
         Me.txtAssetLiability.Name = "txtAssetLiability"
         Me.Label135.AutoSize = True
         Me.Label135.Name = "Label135"
