@@ -400,7 +400,7 @@ Partial Public Class frm138_SalaryTDSComputation
         dRow.Item("FY") = lblFY.Text
         dRow.Item("Quarter") = cboQuarter.Text
         dRow.Item("ReturnType") = cboReturnType.Text
-        dRow.Item("FormType") = cboReturnType.Text
+        dRow.Item("FormType") = "138"
         dRow.Item("TDSSection") = strMajorHead
         dRow.Item("TDS") = Math.Round(RoundComplete(TotalTDS), 0)
         dRow.Item("Surcharge") = Math.Round(RoundComplete(TotalTDSSurcharge), 0)

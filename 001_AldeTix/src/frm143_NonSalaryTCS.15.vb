@@ -345,7 +345,7 @@ L1:
 
     ''' <summary>
     ''' Same steps as the selected-record handler, but over every non-empty row, or every row the
-    ''' filter keeps, without needing a selection. This handler writes FormType "27EQ".
+    ''' filter keeps, without needing a selection.
     ''' </summary>
     Private Sub PrepareChallanForAllRecordToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrepareChallanForAllRecordToolStripMenuItem.Click
 
@@ -507,7 +507,7 @@ L1:
         dr("UpdationMode") = ""
         dr("FY") = lblFY.Text
         dr("Quarter") = cboQuarter.Text
-        dr("FormType") = "27EQ"
+        dr("FormType") = "143"
         dr("ReturnType") = cboReturnType.Text
         dr("TDSSection") = TDSSection
         dr("TDS") = Math.Round(RoundComplete(Amount), 0)

@@ -8,7 +8,7 @@ Partial Public Class frm143_NonSalaryTCS
         Dim Row As Short
         strSQL = ""
         If cboQuarter.Text = "All" Then
-            strSQL = "Select * From TDS_ComputationChallan Where " & "AssesseeNo =" & lblAssesseeNo.Text & " And FY = '" & lblFY.Text & "' And ReturnType ='" & cboReturnType.Text & "' And FormType='140' "
+            strSQL = "Select * From TDS_ComputationChallan Where " & "AssesseeNo =" & lblAssesseeNo.Text & " And FY = '" & lblFY.Text & "' And ReturnType ='" & cboReturnType.Text & "' And FormType='143' "
         Else
             Call ShowErrorMessage("Please Select All in Quater List")
             Exit Sub

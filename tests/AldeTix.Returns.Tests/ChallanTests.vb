@@ -127,7 +127,7 @@ Public Class ChallanTests
         Ui.Run(Sub() Challans.Enter(f, "94C", 10000, "07/06/2026"))
         Ui.Messages.Clear()
         Dim row = Ui.Run(Function()
-                             Dim sheet = ChallanReport("Q1", "140")
+                             Dim sheet = Challans.Report("Q1", "140")
                              Return {CStr(sheet.RowCount), sheet.Cells(0, 9).Text, CStr(Val(sheet.Cells(0, 12).Value)), CStr(Val(sheet.Cells(0, 13).Value)), sheet.Rows(0).BackColor.Name}
                          End Function)
         ' The rows tagged to the challan count as used; the balance row is marked green.
@@ -162,7 +162,7 @@ Public Class ChallanTests
         Ui.Run(Sub() Challans.Enter(f, "195", 8000, "07/07/2026"))
         Ui.Messages.Clear()
         Dim row = Ui.Run(Function()
-                             Dim sheet = ChallanReport("All", "144")
+                             Dim sheet = Challans.Report("All", "144")
                              Return {CStr(sheet.RowCount), sheet.Cells(0, 0).Text, sheet.Cells(0, 9).Text, CStr(Val(sheet.Cells(0, 12).Value)), CStr(Val(sheet.Cells(0, 13).Value))}
                          End Function)
         ' The row tagged to the challan counts as used, in the quarter it was saved in.
@@ -170,17 +170,4 @@ Public Class ChallanTests
         Assert.Equal({"Data load successfully."}, Ui.Messages)
         Deductor.CloseChildren()
     End Sub
-
-    ' The consumed and balance challan report (main menu) for 2026-2027, Original, the quarter and
-    ' form given.
-    Private Shared Function ChallanReport(quarter As String, form As String) As FarPoint.Win.Spread.SheetView
-        Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "ChallanReportToolStripMenuItem").PerformClick()
-        Dim r = DefaultForm("frmChallanReport")
-        Ctl(Of ComboBox)(r, "cboTY").Text = "2026-2027"
-        Ctl(Of ComboBox)(r, "cboReturnType").Text = "Original"
-        Ctl(Of ComboBox)(r, "cboQuater").Text = quarter
-        Ctl(Of ComboBox)(r, "cboForm").Text = form
-        Ctl(Of Button)(r, "btnViewData").PerformClick()
-        Return Field(Of FarPoint.Win.Spread.SheetView)(r, "sprChallan_Sheet1")
-    End Function
 End Class

@@ -4,13 +4,14 @@
 Public Class Form138Tests
     Private Const Table As String = "TDSForm138_SalaryTDSTransaction_2026_2027"
 
-    ' Opens Form 138 for Q1 from the client list, types a salary row and saves it (F5).
+    ' Opens Form 138 for Q1 from the client list, with no challans, types a salary row and saves it (F5).
     Private Shared Function EnterRow(pan As String, deductionDate As String) As Long
         Dim no = Deductor.Selected()
         Try
             Sql("Delete From " & Table & " Where AssesseeNo=" & no)
         Catch
         End Try
+        Sql("Delete From TDS_ComputationChallan Where AssesseeNo=" & no)
         Ui.Messages.Clear()
         SalaryReturns.Form138(pan, deductionDate, 80000, 5000)
         Return no
@@ -23,7 +24,6 @@ Public Class Form138Tests
                                 Dim list = Field(Of FarPoint.Win.Spread.SheetView)(Child("frm138_SalaryTDSComputation"), "sprTransDetails_Sheet1")
                                 Return Enumerable.Range(0, list.RowCount).Any(Function(r) Enumerable.Range(0, list.ColumnCount).Any(Function(c) list.Cells(r, c).Text = "EMPLOYEE ONE"))
                             End Function)
-        Sql("Delete From TDS_ComputationChallan Where AssesseeNo=" & no)
         Dim challanID = Ui.Run(Function() Challans.Enter(Child("frm138_SalaryTDSComputation"), "192", 5000, "07/05/2026"))
         Assert.Empty(Ui.Messages)
         Assert.Equal(challanID, CStr(Sql("Select ChallanID From TDS_ComputationChallan Where AssesseeNo=" & no & " And FormType='138' And Quarter='Q1' And ChallanNo='12345'")))
@@ -34,6 +34,23 @@ Public Class Form138Tests
         Ui.Run(Sub() Ctl(Of Button)(Child("frm138_SalaryTDSComputation"), "btnF9").PerformClick())
         Assert.Equal(1, Ui.Messages.Count)
         Assert.StartsWith("Your License Version Expired.", Ui.Messages(0))
+        Deductor.CloseChildren()
+    End Sub
+
+    ' A challan prepared for all records is a Form 138 challan: the form's challan list and the
+    ' challan report show it, the salary row's tax counted as used.
+    <Fact>
+    Public Sub ChallanForAllRecords_IsListedAndReported()
+        Dim no = EnterRow("AAAPE1234E", "30/04/2026")
+        Dim f = Ui.Run(Function() Child("frm138_SalaryTDSComputation"))
+        Returns.PrepareChallan(f)
+        Dim id = CStr(Sql("Select Max(ChallanID) From TDS_ComputationChallan Where AssesseeNo=" & no))
+        Dim shown = Ui.Run(Function()
+                               Dim list = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprChallan_Sheet1")
+                               Dim report = Challans.Report("Q1", "138")
+                               Return {list.Cells(0, 1).Text, CStr(report.RowCount), report.Cells(0, 1).Text, CStr(Val(report.Cells(0, 12).Value))}
+                           End Function)
+        Assert.Equal({id, "1", id, "5000"}, shown)
         Deductor.CloseChildren()
     End Sub
 

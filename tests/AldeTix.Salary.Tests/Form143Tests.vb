@@ -30,6 +30,34 @@ Public Class Form143Tests
         Deductor.CloseChildren()
     End Sub
 
+    ' A challan prepared for all records is a Form 143 challan: the form's challan list and the
+    ' challan report show it, and Load All Quarter Challan loads it and not a Form 140 challan.
+    <Fact>
+    Public Sub ChallanForAllRecords_IsListedAndLoadedForAllQuarters()
+        Dim no = Deductor.Selected()
+        Try
+            Sql("Delete From " & Table & " Where AssesseeNo=" & no)
+        Catch
+        End Try
+        Sql("Delete From TDS_ComputationChallan Where AssesseeNo=" & no)
+        Ui.Run(Sub()
+                   Click(Ctl(Of Label)(DefaultForm("frmAssesseeIndex"), "lbl26Q1"))
+                   Challans.Enter(Child("frm140_NonSalaryTDS"), "94C", 3000, "07/06/2026")
+               End Sub)
+        Dim f = SalaryReturns.Form143(100000)
+        Returns.PrepareChallan(f)
+        Dim id = CStr(Sql("Select Max(ChallanID) From TDS_ComputationChallan Where AssesseeNo=" & no))
+        Dim shown = Ui.Run(Function()
+                               Dim list = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprChallan_Sheet1")
+                               Dim listed = list.Cells(0, 1).Text
+                               Ctl(Of ComboBox)(f, "cboQuarter").Text = "All"
+                               Field(Of ToolStripMenuItem)(f, "LoadAllQuaterChallanToolStripMenuItem").PerformClick()
+                               Return {listed, list.Cells(0, 1).Text, list.Cells(1, 1).Text, Challans.Report("Q1", "143").Cells(0, 1).Text}
+                           End Function)
+        Assert.Equal({id, id, "", id}, shown)
+        Deductor.CloseChildren()
+    End Sub
+
     ' Choosing the nature of payment in the grid's list takes its section code and rate and
     ' works out the tax collected on the amount.
     <Fact>
