@@ -47,14 +47,19 @@ Partial Public Class frmForm131_16A
         dtDeductee = Connect.GetTable(strSql)
 
 
-        strTableName2 = "TDS_Form144_27QChallan_" & GalreRen_TDS.strTaxYear & "_" & cboQuarter.Text
+        ' The 27Q return keeps the quarter's rows in the year's table (001's Form 144, 006's 27Q form,
+        ' which names it with the year as shown) and its challans in TDS_ComputationChallan; both
+        ' are read under the column names the statements below use.
+        Dim strYearTable As String = If(Me.GetType.Namespace = "ObtaNex", "TDS_NonResidentTDSTransaction_" & frmAssesseeIndex.cboFY.Text, "TDSForm144_NonResidentTDSTransaction_" & GalreRen_TDS.strTaxYear)
 
-        strTableName1 = "TDS_Form144_27QTDS_" & GalreRen_TDS.strTaxYear & "_" & cboQuarter.Text
+        strTableName2 = "(Select AssesseeNo, ReturnType, ChallanID As SrNo, BSRCode As BankBranchCode, DateOfDeposit As DateOfChallan, ChallanNo, ModeOfDeposite As ModeOfDeposit From TDS_ComputationChallan) C"
+
+        strTableName1 = "(Select AssesseeNo, ReturnType, UpdationMode, DeducteeName As DudecteeName, PAN As DudecteePAN, TotalTDS As TotalTaxDeducted, TotalTDS As TotalTaxDeposited, AmountPaid As AmountOfPayment, TDSSection As SectionCode, PaymentDate As DateOfCredit, TagedChallanID As ChallanRowNo From " & If(blnIsMySql, "`" & strYearTable & "`", "[" & strYearTable & "]") & " Where Quarter = '" & cboQuarter.Text & "')"
 
         strAY = Replace(txtAY.Text, "'", "''")
         strQuarter = "Quarter-" & Replace(Microsoft.VisualBasic.Right(cboQuarter.Text, 1), "'", "''")
 
-        If GalreRen_TDS.CheckTableExist(strTableName1) = False Then
+        If GalreRen_TDS.CheckTableExist(strYearTable) = False Then
             MsgBox("TDS Data Not Present for the Selected Quarter of the AY", MsgBoxStyle.Information)
             Exit Sub
         End If
@@ -143,10 +148,10 @@ Partial Public Class frmForm131_16A
             Dim dtDist As DataTable
 
             If blnIsMySql = False Then
-                strSql = "Select Distinct DudecteeName, DudecteePAN From " & strTableName1 & "  Where AssesseeNo = " & lblAssesseeNo.Text & "  And ReturnType ='" & IIf(blnIsRevised = True, "Revised", "Original") & "'" & _
+                strSql = "Select Distinct DudecteeName, DudecteePAN From " & strTableName1 & " T  Where AssesseeNo = " & lblAssesseeNo.Text & "  And ReturnType ='" & IIf(blnIsRevised = True, "Revised", "Original") & "'" & _
                     " And Isnull(UpdationMode,'') Not In ('" & "Delete" & "')  AND DudecteePAN Not IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID')" & " Order By DudecteePAN"
             Else
-                strSql = "Select Distinct DudecteeName, DudecteePAN From " & strTableName1 & "  Where AssesseeNo = " & lblAssesseeNo.Text & "  And ReturnType ='" & IIf(blnIsRevised = True, "Revised", "Original") & "'" & _
+                strSql = "Select Distinct DudecteeName, DudecteePAN From " & strTableName1 & " T  Where AssesseeNo = " & lblAssesseeNo.Text & "  And ReturnType ='" & IIf(blnIsRevised = True, "Revised", "Original") & "'" & _
                     " And Ifnull(UpdationMode,'') Not In ('" & "Delete" & "')  AND DudecteePAN Not IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID')" & " Order By DudecteePAN"
             End If
 
@@ -254,7 +259,7 @@ Partial Public Class frmForm131_16A
                         drowTdsSumm.Item("ReceiptNumber") = txtReceiptNumber.Text
 
                         If blnIsMySql = False Then
-                            strSql = "Select Sum(TotalTaxDeducted)as TotalTaxDeducted, sum(TotalTaxDeposited) As TotalTaxDeposited From " & strTableName1 & "  Where AssesseeNo = " & lblAssesseeNo.Text & "  And ReturnType = '" & IIf(blnIsRevised = True, "Revised", "Original") & "'" & _
+                            strSql = "Select Sum(TotalTaxDeducted)as TotalTaxDeducted, sum(TotalTaxDeposited) As TotalTaxDeposited From " & strTableName1 & " T  Where AssesseeNo = " & lblAssesseeNo.Text & "  And ReturnType = '" & IIf(blnIsRevised = True, "Revised", "Original") & "'" & _
                                     " And Isnull(UpdationMode,'') <> '" & "Delete" & "'" & " And DudecteePAN = '" & Replace(strPAN, "'", "''") & "'"
 
                             Dim rsTDS As SqlDataReader
@@ -269,7 +274,7 @@ Partial Public Class frmForm131_16A
                             rsTDS.Close()
 
                         Else
-                            strSql = "Select Sum(TotalTaxDeducted)as TotalTaxDeducted, sum(TotalTaxDeposited) As TotalTaxDeposited From " & strTableName1 & "  Where AssesseeNo = " & lblAssesseeNo.Text & "  And ReturnType = '" & IIf(blnIsRevised = True, "Revised", "Original") & "'" & _
+                            strSql = "Select Sum(TotalTaxDeducted)as TotalTaxDeducted, sum(TotalTaxDeposited) As TotalTaxDeposited From " & strTableName1 & " T  Where AssesseeNo = " & lblAssesseeNo.Text & "  And ReturnType = '" & IIf(blnIsRevised = True, "Revised", "Original") & "'" & _
                                 " And Ifnull(UpdationMode,'') <> '" & "Delete" & "'" & " And DudecteePAN = '" & Replace(strPAN, "'", "''") & "'"
 
                             Dim rsTDS As MySqlDataReader
@@ -514,11 +519,11 @@ Partial Public Class frmForm131_16A
             Next
 
             If blnIsMySql = False Then
-                strSql = "Select Distinct DudecteeName, DudecteePAN From " & strTableName1 & "  Where AssesseeNo = " & lblAssesseeNo.Text & "  " & _
+                strSql = "Select Distinct DudecteeName, DudecteePAN From " & strTableName1 & " T  Where AssesseeNo = " & lblAssesseeNo.Text & "  " & _
                     " And ReturnType ='" & IIf(blnIsRevised = True, "Revised", "Original") & "'" & _
                     " And Isnull(UpdationMode,'') Not In ('" & "Delete" & "')  AND DudecteePAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID')" & " Order By DudecteeName"
             Else
-                strSql = "Select Distinct DudecteeName, DudecteePAN From " & strTableName1 & "  Where AssesseeNo = " & lblAssesseeNo.Text & "  " & _
+                strSql = "Select Distinct DudecteeName, DudecteePAN From " & strTableName1 & " T  Where AssesseeNo = " & lblAssesseeNo.Text & "  " & _
                     " And ReturnType ='" & IIf(blnIsRevised = True, "Revised", "Original") & "'" & _
                     " And Ifnull(UpdationMode,'') Not In ('" & "Delete" & "')  AND DudecteePAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID')" & " Order By DudecteeName"
             End If
@@ -575,7 +580,7 @@ Partial Public Class frmForm131_16A
                         drowTdsSumm.Item("ReceiptNumber") = txtReceiptNumber.Text
 
                         If blnIsMySql = False Then
-                            strSql = "Select Sum(TotalTaxDeducted)as TotalTaxDeducted, sum(TotalTaxDeposited) As TotalTaxDeposited From " & strTableName1 & "  Where AssesseeNo = " & lblAssesseeNo.Text & "  And ReturnType = '" & IIf(blnIsRevised = True, "Revised", "Original") & "'" & _
+                            strSql = "Select Sum(TotalTaxDeducted)as TotalTaxDeducted, sum(TotalTaxDeposited) As TotalTaxDeposited From " & strTableName1 & " T  Where AssesseeNo = " & lblAssesseeNo.Text & "  And ReturnType = '" & IIf(blnIsRevised = True, "Revised", "Original") & "'" & _
                                     " And Isnull(UpdationMode,'') <> '" & "Delete" & "'" & " And DudecteeName = '" & Replace(strName, "'", "''") & "'"
 
                             Dim rsTDS As SqlDataReader
@@ -590,7 +595,7 @@ Partial Public Class frmForm131_16A
                             rsTDS.Close()
 
                         Else
-                            strSql = "Select Sum(TotalTaxDeducted)as TotalTaxDeducted, sum(TotalTaxDeposited) As TotalTaxDeposited From " & strTableName1 & "  Where AssesseeNo = " & lblAssesseeNo.Text & "  And ReturnType = '" & IIf(blnIsRevised = True, "Revised", "Original") & "'" & _
+                            strSql = "Select Sum(TotalTaxDeducted)as TotalTaxDeducted, sum(TotalTaxDeposited) As TotalTaxDeposited From " & strTableName1 & " T  Where AssesseeNo = " & lblAssesseeNo.Text & "  And ReturnType = '" & IIf(blnIsRevised = True, "Revised", "Original") & "'" & _
                                 " And Ifnull(UpdationMode,'') <> '" & "Delete" & "'" & " And DudecteeName = '" & Replace(strName, "'", "''") & "'"
 
                             Dim rsTDS As MySqlDataReader

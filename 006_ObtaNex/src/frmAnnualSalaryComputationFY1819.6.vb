@@ -186,12 +186,22 @@ Partial Public Class frmAnnualSalaryComputationFY1819
             strQry = "Select Quarter,ReturnType,isnull(Sum(TotalTDS),0) as TDSDeducted From " & strTblName & " Where AssesseeNo=@AssesseeNo And EmployeeName=@EmployeeName Group By Quarter,ReturnType Order By Quarter,ReturnType"
         End If
 
-        da = New SqlClient.SqlDataAdapter(strQry, cnTPTDS)
-        da.SelectCommand.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
-        ' Nothing is replaced by an empty string so the parameter always carries a value.
-        da.SelectCommand.Parameters.AddWithValue("@PAN", If(strPAN, ""))
-        da.SelectCommand.Parameters.AddWithValue("@EmployeeName", If(strName, ""))
-        da.Fill(ds, "GetTDS")
+        If blnIsMySql Then
+            ' MySQL spells ISNULL as IFNULL and quotes the year's table (its name holds the year's "-").
+            Dim adp As New MySql.Data.MySqlClient.MySqlDataAdapter("Select Quarter,ReturnType,IFNULL(Sum(TotalTDS),0) as TDSDeducted From `" & strTblName & "` Where AssesseeNo=@AssesseeNo And " _
+                & If(CheckPan(strPAN), "PAN=@PAN", "EmployeeName=@EmployeeName") & " Group By Quarter,ReturnType Order By Quarter,ReturnType", cnTPTDSMySql)
+            adp.SelectCommand.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
+            adp.SelectCommand.Parameters.AddWithValue("@PAN", If(strPAN, ""))
+            adp.SelectCommand.Parameters.AddWithValue("@EmployeeName", If(strName, ""))
+            adp.Fill(ds, "GetTDS")
+        Else
+            da = New SqlClient.SqlDataAdapter(strQry, cnTPTDS)
+            da.SelectCommand.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
+            ' Nothing is replaced by an empty string so the parameter always carries a value.
+            da.SelectCommand.Parameters.AddWithValue("@PAN", If(strPAN, ""))
+            da.SelectCommand.Parameters.AddWithValue("@EmployeeName", If(strName, ""))
+            da.Fill(ds, "GetTDS")
+        End If
         dt = ds.Tables("GetTDS")
 
         ' A Revised row replaces the Original for the same quarter; the two are never added. For
@@ -251,8 +261,15 @@ ErrHandler:
                     strTblName = "TDS_AnnualSalaryTDSTransaction_" & lblFY.Text
                     strQry = "Delete From " & strTblName & " Where ID=" & lngID
                     CheckDatabaseConnection()
-                    cmdGetData = New SqlClient.SqlCommand(strQry, cnTPTDS)
-                    cmdGetData.ExecuteNonQuery()
+                    If blnIsMySql Then
+                        ' On MySQL the year's table is named with "_" for the "-" of the year, as the form saves it.
+                        Dim cmdMySql As New MySql.Data.MySqlClient.MySqlCommand("Delete From `TDS_AnnualSalaryTDSTransaction_" & lblFY.Text.Replace("-", "_") & "` Where ID=@ID", cnTPTDSMySql)
+                        cmdMySql.Parameters.AddWithValue("@ID", lngID)
+                        cmdMySql.ExecuteNonQuery()
+                    Else
+                        cmdGetData = New SqlClient.SqlCommand(strQry, cnTPTDS)
+                        cmdGetData.ExecuteNonQuery()
+                    End If
 
                     sprTransDetails_Sheet1.RemoveRows(sprTransDetails_Sheet1.GetSelection(intTblRowCount).Row, 1)
                 End If

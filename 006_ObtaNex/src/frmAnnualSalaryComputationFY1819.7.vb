@@ -51,10 +51,17 @@ Partial Public Class frmAnnualSalaryComputationFY1819
                 strSql = "Delete From [" & strTableName & "] Where ReturnType=@ReturnType"
                 Call CheckDatabaseConnection()
 
-                cmdSql = New SqlCommand(strSql, cnTPTDS)
-                ' The return type is sent as a parameter, not spliced into the SQL.
-                cmdSql.Parameters.AddWithValue("@ReturnType", lblReturnType.Text)
-                cmdSql.ExecuteNonQuery()
+                If blnIsMySql Then
+                    ' On MySQL the year's table is named with "_" for the "-" of the year, as the form saves it.
+                    Dim cmdMySql As New MySql.Data.MySqlClient.MySqlCommand("Delete From `TDS_AnnualSalaryTDSTransaction_" & lblFY.Text.Replace("-", "_") & "` Where ReturnType=@ReturnType", cnTPTDSMySql)
+                    cmdMySql.Parameters.AddWithValue("@ReturnType", lblReturnType.Text)
+                    cmdMySql.ExecuteNonQuery()
+                Else
+                    cmdSql = New SqlCommand(strSql, cnTPTDS)
+                    ' The return type is sent as a parameter, not spliced into the SQL.
+                    cmdSql.Parameters.AddWithValue("@ReturnType", lblReturnType.Text)
+                    cmdSql.ExecuteNonQuery()
+                End If
                 Me.sprTransDetails_Sheet1.RemoveRows(Me.sprTransDetails_Sheet1.GetSelection(i).Row, 1)
             Next
             MsgBox("Deletion Process Completed Successfully.")

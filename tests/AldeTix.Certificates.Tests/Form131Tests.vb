@@ -1,6 +1,7 @@
 ' Form 131 (16A, non-salary TDS certificate) and Form 133 (27D, TCS certificate): each generated
 ' from its saved return (Form 140, Form 143), previewed through the report, exported to PDF, and
-' listed in the register, which exports. The two forms share these steps.
+' listed in the register, which exports. The two forms share these steps. Form 131 is also
+' generated from a Form 144 (27Q) quarter.
 Public Class Form131Tests
     <Fact>
     Public Sub Form131_FromForm140_GeneratedPreviewedExportedAndRegistered()
@@ -12,6 +13,44 @@ Public Class Form131Tests
         QuarterCertificate(no, "Form16ASoftwareToolStripMenuItem", "frmForm131_16A", "rad26Q", "TDS_Form16A", "SUPPLIER ONE", "AAAPS1234S")
         ' The row's challan reaches the certificate's annexure.
         Assert.Equal("1000", CStr(Sql("Select Sum(TotalTaxDeposited) From TDS_Form16A_AnnexureII Where AssesseeNo=" & no & " And Quarter='Quarter-1'")))
+    End Sub
+
+    <Fact>
+    Public Sub Form131_FromForm144_Generated()
+        Dim no = Steps.Selected()
+        ' The second quarter (the Form 140 test sums the first's annexure) entered through Form 144:
+        ' one row of 1000 tax, a challan prepared for it.
+        Returns.Clear(no)
+        Sql("Delete From TDSForm144_NonResidentTDSTransaction_2026_2027 Where AssesseeNo=" & no)
+        Dim f = Ui.Run(Function()
+                           Click(Ctl(Of Label)(DefaultForm("frmAssesseeIndex"), "lbl27Q2"))
+                           Dim r = Deductor.Child("frm144_NonSalaryNonResidence")
+                           Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(r, "sprEntry_Sheet1")
+                           sheet.Cells(2, 1).Value = "OVERSEAS LICENSOR"
+                           sheet.Cells(3, 5).Value = "AAACL5678L"
+                           sheet.Cells(3, 1).Value = "195-Other sums payable to a non-resident"
+                           sheet.Cells(0, 1).Value = "20/08/2026"
+                           sheet.Cells(1, 1).Value = "20/08/2026"
+                           sheet.Cells(5, 1).Value = 50000
+                           sheet.Cells(3, 3).Value = 1000
+                           sheet.Cells(6, 3).Value = 1000
+                           Ctl(Of Button)(r, "btnF5").PerformClick()
+                           Return r
+                       End Function)
+        Returns.PrepareChallan(f)
+        Deductor.CloseChildren()
+        Ui.Messages.Clear()
+        Ui.Run(Sub()
+                   Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form16ASoftwareToolStripMenuItem").PerformClick()
+                   Dim c = Deductor.Child("frmForm131_16A")
+                   Ctl(Of RadioButton)(c, "rad27Q").Checked = True
+                   Ctl(Of ComboBox)(c, "cboQuarter").SelectedIndex = 1
+                   Ctl(Of TextBox)(c, "txtReceiptNumber").Text = "QQRRSSTT"
+                   Ctl(Of Button)(c, "btnGenerateCertificate").PerformClick()
+               End Sub)
+        Assert.True("1000" = CStr(Sql("Select TotalTaxDeducted From TDS_Form16A Where AssesseeNo=" & no & " And CertificateGeneratedFrom='27Q'")), String.Join(" | ", Ui.Messages))
+        Assert.Equal("1000", CStr(Sql("Select Sum(TotalTaxDeposited) From TDS_Form16A_AnnexureII Where AssesseeNo=" & no & " And Quarter='Quarter-2'")))
+        Deductor.CloseChildren()
     End Sub
 
     <Fact>

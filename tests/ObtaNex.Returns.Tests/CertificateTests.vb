@@ -2,7 +2,7 @@
 ' TCS computation (its F11), previewed through the report stand-in; the bulk PDF export is held back
 ' in the unlicensed demo with the form's message. Also from the 27EQ return itself (Form 27D, From
 ' 27EQ): its collections and challans as the return form saved them; Form 16A likewise from the 26Q
-' return (From 140(26Q)). Certificates prepared by hand
+' and 27Q returns (From 140(26Q), From 144(27Q)). Certificates prepared by hand
 ' are saved apart and previewed together.
 Public Class CertificateTests
     <Fact>
@@ -77,21 +77,44 @@ Public Class CertificateTests
     Public Sub Form16A_GeneratedFromThe26QReturn()
         Dim no = NewAssessee()
         Save26QQuarter()
-        ' Form 16A (main menu), from the 26Q return (From 140(26Q)) of the first quarter.
-        Ui.Run(Sub() Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form16ASoftwareToolStripMenuItem").PerformClick())
-        Dim f = OpenForm("frmForm131_16A")
-        Ui.Messages.Clear()
-        LeavingInputBoxes(Sub()
-                              Field(Of RadioButton)(f, "rad26Q").Checked = True
-                              Field(Of ComboBox)(f, "cboQuarter").Text = "Q1"
-                              Field(Of Control)(f, "txtReceiptNumber").Text = "123456789012345"
-                              Click(f, "btnGenerateCertificate_Click")
-                          End Sub)
-        Dim where = " Where AssesseeNo=" & no & " And CertificateID=(Select CertificateID From TDS_Form16A Where AssesseeNo=" & no & " And CertificateGeneratedFrom='26Q')"
+        Dim where = Generate16A(no, "rad26Q", "26Q")
         Assert.True("7500" = CStr(Sql("Select TotalTaxDeducted From TDS_Form16A Where AssesseeNo=" & no & " And CertificateGeneratedFrom='26Q'")), String.Join(" | ", Ui.Messages))
         Assert.Equal("80000", CStr(Sql("Select Sum(AmountPaid) From TDS_Form16A_PaymentSummary" & where)))
         Assert.Equal("0510001", CStr(Sql("Select BankBranchCode From TDS_Form16A_AnnexureII" & where)))
     End Sub
+
+    <Fact>
+    Public Sub Form16A_GeneratedFromThe27QReturn()
+        Dim no = NewAssessee()
+        SaveQuarter("lbl27Q1_Click", "frmNonSalaryNonResidence", 1000,
+                    Sub(sheet, fy)
+                        sheet.Cells(2, 1).Value = "OVERSEAS LICENSOR"
+                        sheet.Cells(0, 1).Value = "20/06/" & fy.Substring(0, 4)
+                        sheet.Cells(1, 1).Value = "20/06/" & fy.Substring(0, 4)
+                        sheet.Cells(3, 1).Value = "Royalty"
+                        sheet.Cells(3, 5).Value = "AAACL5678L"
+                        sheet.Cells(5, 1).Value = 80000
+                        sheet.Cells(3, 3).Value = 1000
+                    End Sub)
+        Dim where = Generate16A(no, "rad27Q", "27Q")
+        Assert.True("1000" = CStr(Sql("Select TotalTaxDeducted From TDS_Form16A Where AssesseeNo=" & no & " And CertificateGeneratedFrom='27Q'")), String.Join(" | ", Ui.Messages))
+        Assert.Equal("0510001", CStr(Sql("Select BankBranchCode From TDS_Form16A_AnnexureII" & where)))
+    End Sub
+
+    ' Form 16A (main menu) generated from the return the radio names, for the first quarter; returns
+    ' the filter of that certificate's annexure rows.
+    Private Function Generate16A(no As String, radio As String, source As String) As String
+        Ui.Run(Sub() Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form16ASoftwareToolStripMenuItem").PerformClick())
+        Dim f = OpenForm("frmForm131_16A")
+        Ui.Messages.Clear()
+        LeavingInputBoxes(Sub()
+                              Field(Of RadioButton)(f, radio).Checked = True
+                              Field(Of ComboBox)(f, "cboQuarter").Text = "Q1"
+                              Field(Of Control)(f, "txtReceiptNumber").Text = "123456789012345"
+                              Click(f, "btnGenerateCertificate_Click")
+                          End Sub)
+        Return " Where AssesseeNo=" & no & " And CertificateID=(Select CertificateID From TDS_Form16A Where AssesseeNo=" & no & " And CertificateGeneratedFrom='" & source & "')"
+    End Function
 
     <Fact>
     Public Sub Form27D_TwoManualCertificatesSavedApartAndPreviewed()

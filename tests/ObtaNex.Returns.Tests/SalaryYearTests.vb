@@ -1,6 +1,7 @@
 ' Readers of the 24Q salary year: the employee's year entered in the 24Q return (the fourth quarter
 ' and its annual salary computation) shows in Part B of the older Form 16 TRACES screen and in the
-' Form 12BA statements filled from 24Q.
+' Form 12BA statements filled from 24Q; the computation itself brings the quarters' tax deducted for
+' an employee picked from its list, and deletes a selected row.
 Public Class SalaryYearTests
     <Fact>
     Public Sub Form16TracesOld_PartBFilledFrom24Q()
@@ -40,5 +41,42 @@ Public Class SalaryYearTests
                End Sub)
         Assert.Equal({"This will delete the Table and its related details before filling. DO you want to continue?", "Data Imported Successfully from 24Q"}, Ui.Messages)
         Assert.Equal("900000", CStr(Sql("Select IncomeSalary From TDS_Form123_12BABulkMaster Where AssesseeNo=" & no & " And PAN='AAAPE1234E'")))
+    End Sub
+
+    <Fact>
+    Public Sub AnnualComputation_ShowsTheQuartersTDSAndDeletesASelectedRow()
+        Dim no = NewAssessee()
+        Dim fy = SaveSalaryYear(59800)
+        ' The employee added to the master from the 24Q form's panel, then picked in the computation's list.
+        Dim q4 = OpenForm("frmSalaryTDSComputation")
+        Ui.Run(Sub()
+                   Click(q4, "picMaster_Click")
+                   Field(Of Control)(q4, "txtName").Text = "EMPLOYEE ONE"
+                   Field(Of Control)(q4, "txtDeducteePAN").Text = "AAAPE1234E"
+                   Click(q4, "btnSaveDeductee_Click")
+               End Sub)
+        Dim annual = OpenForm("frmAnnualSalaryComputationFY1819")
+        Ui.Messages.Clear()
+        Dim tds = Ui.Run(Function()
+                             Field(Of CheckBox)(annual, "chkDeducteeListWithHiddenDeductee").Checked = True
+                             Dim spread = Field(Of FarPoint.Win.Spread.FpSpread)(annual, "sprEntry")
+                             Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(annual, "sprEntry_Sheet1")
+                             spread.Focus()
+                             sheet.SetActiveCell(0, 1)
+                             spread.GetType().GetMethod("StartEditing", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(spread, New Object() {Nothing})
+                             Dim combo = spread.Controls.OfType(Of ComboBox)().Single()
+                             combo.SelectedIndex = combo.Items.IndexOf("EMPLOYEE ONE")
+                             Return Val(sheet.Cells(5, 5).Value)
+                         End Function)
+        Assert.True(tds = 59800, tds & " | " & String.Join(" | ", Ui.Messages))
+        ' The saved row, listed (F6) and clicked, deleted from the list's menu.
+        Ui.Run(Sub()
+                   Click(annual, "btnF6_Click")
+                   Dim list = Field(Of FarPoint.Win.Spread.FpSpread)(annual, "sprTransDetails")
+                   Dim rect = CType(list.GetType().GetMethod("CellRect", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(list, New Object() {0, 2}), Drawing.Rectangle)
+                   GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(list, New Object() {New MouseEventArgs(MouseButtons.Left, 1, rect.X + 3, rect.Y + 3, 0)})
+                   Click(annual, "DeleteTransactionToolStripMenuItem_Click")
+               End Sub)
+        Assert.Equal(0L, CLng(Sql("Select Count(*) From `TDS_AnnualSalaryTDSTransaction_" & fy.Replace("-", "_") & "` Where AssesseeNo=" & no)))
     End Sub
 End Class
