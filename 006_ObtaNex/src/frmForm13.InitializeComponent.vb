@@ -1,11 +1,16 @@
 ' Part 1 of the layout did not come with the form: it creates the controls, sets the panels and group
 ' boxes that hold them (the header Panel1 with the year, TDS/TCS choice, margins and buttons; the
-' scrolling Panel2 with the form's body; Annexure I's group) and the header's own controls, then
-' runs parts 2-5 (InitializeComponentPart2 ... Part5), which place and set the rest.
+' scrolling Panel2 with the form's body; Annexure I's group), the header's own controls and the
+' columns of four Annexure I grids (interest on securities, immovable property, rent, lottery
+' commission: what their save, load and preview read), then runs parts 2-5
+' (InitializeComponentPart2 ... Part5), which place and set the rest.
 Partial Class frmForm13
 
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
+        Dim TextCellType1 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        Dim NumberCellType1 As FarPoint.Win.Spread.CellType.NumberCellType = New FarPoint.Win.Spread.CellType.NumberCellType()
+        Dim DateTimeCellType1 As FarPoint.Win.Spread.CellType.DateTimeCellType = New FarPoint.Win.Spread.CellType.DateTimeCellType()
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.lblAssesseeNo = New System.Windows.Forms.Label()
         Me.btnPrint = New System.Windows.Forms.Button()
@@ -566,6 +571,85 @@ Partial Class frmForm13
         Me.sprLotteryCommission.Size = New System.Drawing.Size(12, 34)
         Me.sprLotteryCommission.TabIndex = 492
         Me.sprLotteryCommission.Visible = False
+        TextCellType1.Multiline = True
+        TextCellType1.WordWrap = True
+        NumberCellType1.DecimalPlaces = 0
+        NumberCellType1.MaximumValue = 99999999999999.0R
+        NumberCellType1.MinimumValue = -99999999999999.0R
+        DateTimeCellType1.DateTimeFormat = FarPoint.Win.Spread.CellType.DateTimeFormat.UserDefined
+        DateTimeCellType1.UserDefinedFormat = "dd/MM/yyyy"
+        '
+        'sprIntOnSecurities_Sheet1
+        '
+        Me.sprIntOnSecurities_Sheet1.Reset()
+        Me.sprIntOnSecurities_Sheet1.SheetName = "Sheet1"
+        Me.sprIntOnSecurities_Sheet1.ColumnCount = 5
+        Me.sprIntOnSecurities_Sheet1.RowCount = 1
+        Me.sprIntOnSecurities_Sheet1.ColumnHeader.Rows.Get(0).Height = 44.0!
+        Me.sprIntOnSecurities_Sheet1.Columns.Get(0).CellType = TextCellType1
+        Me.sprIntOnSecurities_Sheet1.Columns.Get(0).Label = "Description of securities"
+        Me.sprIntOnSecurities_Sheet1.Columns.Get(0).Width = 290.0!
+        Me.sprIntOnSecurities_Sheet1.Columns.Get(1).CellType = TextCellType1
+        Me.sprIntOnSecurities_Sheet1.Columns.Get(1).Label = "Number of securities"
+        Me.sprIntOnSecurities_Sheet1.Columns.Get(1).Width = 110.0!
+        Me.sprIntOnSecurities_Sheet1.Columns.Get(2).CellType = DateTimeCellType1
+        Me.sprIntOnSecurities_Sheet1.Columns.Get(2).Label = "Date of securities"
+        Me.sprIntOnSecurities_Sheet1.Columns.Get(2).Width = 110.0!
+        Me.sprIntOnSecurities_Sheet1.Columns.Get(3).CellType = NumberCellType1
+        Me.sprIntOnSecurities_Sheet1.Columns.Get(3).Label = "Amount of securities"
+        Me.sprIntOnSecurities_Sheet1.Columns.Get(3).Width = 150.0!
+        Me.sprIntOnSecurities_Sheet1.Columns.Get(4).CellType = NumberCellType1
+        Me.sprIntOnSecurities_Sheet1.Columns.Get(4).Label = "Estimated amount of interest to be received"
+        Me.sprIntOnSecurities_Sheet1.Columns.Get(4).Width = 170.0!
+        Me.sprIntOnSecurities_Sheet1.RowHeader.Columns.Get(0).Width = 0.0!
+        Me.sprIntOnSecurities_Sheet1.Rows.Get(0).Height = 62.0!
+        '
+        'sprImmovableProperty_Sheet1
+        '
+        Me.sprImmovableProperty_Sheet1.Reset()
+        Me.sprImmovableProperty_Sheet1.SheetName = "Sheet1"
+        Me.sprImmovableProperty_Sheet1.ColumnCount = 2
+        Me.sprImmovableProperty_Sheet1.RowCount = 1
+        Me.sprImmovableProperty_Sheet1.ColumnHeader.Rows.Get(0).Height = 44.0!
+        Me.sprImmovableProperty_Sheet1.Columns.Get(0).CellType = TextCellType1
+        Me.sprImmovableProperty_Sheet1.Columns.Get(0).Label = "Name and address of the person responsible for paying compensation on acquisition of immovable property"
+        Me.sprImmovableProperty_Sheet1.Columns.Get(0).Width = 502.0!
+        Me.sprImmovableProperty_Sheet1.Columns.Get(1).CellType = NumberCellType1
+        Me.sprImmovableProperty_Sheet1.Columns.Get(1).Label = "Estimated amount of compensation to be received"
+        Me.sprImmovableProperty_Sheet1.Columns.Get(1).Width = 257.0!
+        Me.sprImmovableProperty_Sheet1.RowHeader.Columns.Get(0).Width = 0.0!
+        Me.sprImmovableProperty_Sheet1.Rows.Get(0).Height = 62.0!
+        '
+        'sprRent_Sheet1
+        '
+        Me.sprRent_Sheet1.Reset()
+        Me.sprRent_Sheet1.SheetName = "Sheet1"
+        Me.sprRent_Sheet1.ColumnCount = 2
+        Me.sprRent_Sheet1.RowCount = 1
+        Me.sprRent_Sheet1.ColumnHeader.Rows.Get(0).Height = 44.0!
+        Me.sprRent_Sheet1.Columns.Get(0).CellType = TextCellType1
+        Me.sprRent_Sheet1.Columns.Get(0).Label = "Name and address of the person responsible for paying rent"
+        Me.sprRent_Sheet1.Columns.Get(0).Width = 502.0!
+        Me.sprRent_Sheet1.Columns.Get(1).CellType = NumberCellType1
+        Me.sprRent_Sheet1.Columns.Get(1).Label = "Estimated amount of rent to be received"
+        Me.sprRent_Sheet1.Columns.Get(1).Width = 257.0!
+        Me.sprRent_Sheet1.RowHeader.Columns.Get(0).Width = 0.0!
+        Me.sprRent_Sheet1.Rows.Get(0).Height = 62.0!
+        '
+        'sprLotteryCommission_Sheet1
+        '
+        Me.sprLotteryCommission_Sheet1.Reset()
+        Me.sprLotteryCommission_Sheet1.SheetName = "Sheet1"
+        Me.sprLotteryCommission_Sheet1.ColumnCount = 2
+        Me.sprLotteryCommission_Sheet1.RowCount = 1
+        Me.sprLotteryCommission_Sheet1.ColumnHeader.Rows.Get(0).Height = 44.0!
+        Me.sprLotteryCommission_Sheet1.Columns.Get(0).CellType = TextCellType1
+        Me.sprLotteryCommission_Sheet1.Columns.Get(0).Label = "Name and address of the person responsible for paying commission on the sale of lottery tickets"
+        Me.sprLotteryCommission_Sheet1.Columns.Get(0).Width = 502.0!
+        Me.sprLotteryCommission_Sheet1.Columns.Get(1).CellType = NumberCellType1
+        Me.sprLotteryCommission_Sheet1.Columns.Get(1).Label = "Estimated amount of commission on the sale of lottery tickets to be received"
+        Me.sprLotteryCommission_Sheet1.Columns.Get(1).Width = 257.0!
+        Me.sprLotteryCommission_Sheet1.RowHeader.Columns.Get(0).Width = 0.0!
         InitializeComponentPart2()
         InitializeComponentPart3()
         InitializeComponentPart4()

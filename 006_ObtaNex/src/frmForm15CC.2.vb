@@ -311,11 +311,11 @@ L1:
                 Exit Sub
             End If
             myreader.Close()
-            Sel = "CREATE TABLE [dbo].[TDS_Form15CCDetails](" & vbCrLf & vbTab & "[AssesseeNo] [bigint] NOT NULL," & vbCrLf & vbTab & "[FY] [nvarchar](10) NULL," & vbCrLf & vbTab & "[Quarter] [nvarchar](10) NULL," & vbCrLf & vbTab & "[RemitterName] [nvarchar](max) NULL," & vbCrLf & vbTab & "[PanOption] [nvarchar](50) NULL," & vbCrLf & vbTab & "[RemitterPAN] [nvarchar](10) NULL," & vbCrLf & vbTab & "[RemitteeName] [nchar](10) NULL," & vbCrLf & vbTab & "[RemitteePAN] [nvarchar](10) NULL," & vbCrLf & vbTab & "[Amount] [float] NULL," & vbCrLf & vbTab & "[Date] [text] NULL," & vbCrLf & vbTab & "[Country] [nvarchar](50) NULL," & vbCrLf _
+            Sel = "CREATE TABLE [dbo].[TDS_Form15CCDetails](" & vbCrLf & vbTab & "[AssesseeNo] [bigint] NOT NULL," & vbCrLf & vbTab & "[FY] [nvarchar](10) NULL," & vbCrLf & vbTab & "[Quarter] [nvarchar](10) NULL," & vbCrLf & vbTab & "[RemitterName] [nvarchar](max) NULL," & vbCrLf & vbTab & "[PanOption] [nvarchar](50) NULL," & vbCrLf & vbTab & "[RemitterPAN] [nvarchar](10) NULL," & vbCrLf & vbTab & "[RemitteeName] [nvarchar](max) NULL," & vbCrLf & vbTab & "[RemitteePAN] [nvarchar](10) NULL," & vbCrLf & vbTab & "[Amount] [float] NULL," & vbCrLf & vbTab & "[Date] [text] NULL," & vbCrLf & vbTab & "[Country] [nvarchar](50) NULL," & vbCrLf _
                         & vbTab & "[Purpose] [nvarchar](max) NULL," & vbCrLf & vbTab & "[AckNo] [nvarchar](100) NULL" & vbCrLf & ") ON [PRIMARY] TEXTIMAGE_ON [PRIMARY]"
             RunSql(Sel)
         Else
-            Sel = "CREATE TABLE IF NOT EXISTS TDS_Form15CCDetails(AssesseeNo bigint NOT NULL,FY nvarchar(10) NULL,Quarter nvarchar(10) NULL,RemitterName nvarchar(500) NULL,PanOption nvarchar(50) NULL,RemitterPAN nvarchar(10) NULL,RemitteeName nchar(10) NULL,RemitteePAN nvarchar(10) NULL,Amount Double NULL,Date text NULL,Country nvarchar(50) NULL,Purpose nvarchar(500) NULL,AckNo nvarchar(100) NULL)"
+            Sel = "CREATE TABLE IF NOT EXISTS TDS_Form15CCDetails(AssesseeNo bigint NOT NULL,FY nvarchar(10) NULL,Quarter nvarchar(10) NULL,RemitterName nvarchar(500) NULL,PanOption nvarchar(50) NULL,RemitterPAN nvarchar(10) NULL,RemitteeName nvarchar(500) NULL,RemitteePAN nvarchar(10) NULL,Amount Double NULL,Date text NULL,Country nvarchar(50) NULL,Purpose nvarchar(500) NULL,AckNo nvarchar(100) NULL)"
             RunSql(Sel)
         End If
 L0:

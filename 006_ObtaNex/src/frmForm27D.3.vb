@@ -14,8 +14,8 @@ Partial Public Class frmForm27D
     End Function
 
     ''' <summary>
-    ''' Creates TDS_Form27D when it is missing. When it already exists, only the ID key column is
-    ''' added. A freshly created table gets no ID column until the next call takes the ALTER path.
+    ''' Creates TDS_Form27D when it is missing, with its ID key column. When it already exists, only
+    ''' the ID key column is added.
     ''' </summary>
     Private Sub CheckTableTDS_Form27D()
         On Error GoTo PROC_ERR
@@ -70,7 +70,8 @@ Partial Public Class frmForm27D
   "[FormDate] [nvarchar](50) NULL," &
   "[Branch] [nvarchar](50) NULL," &
   "[AmtToWord] [nvarchar](max) NULL," &
-  "[LastUpdatedOn] [nvarchar](50) NULL" &
+  "[LastUpdatedOn] [nvarchar](50) NULL," &
+  "[ID] [bigint] IDENTITY(1,1) NOT NULL CONSTRAINT [PK_" & TblName & "] PRIMARY KEY CLUSTERED" &
 ") ON [PRIMARY]"
             Cmd = New SqlCommand(SqlStr, cnTPTDS)
             Cmd.ExecuteNonQuery()
@@ -116,7 +117,8 @@ Partial Public Class frmForm27D
   "FormDate nvarchar(50) NULL," &
   "Branch nvarchar(50) NULL," &
   "AmtToWord nvarchar(1000) NULL," &
-  "LastUpdatedOn nvarchar(50) NULL" &
+  "LastUpdatedOn nvarchar(50) NULL," &
+  "ID bigint NOT NULL AUTO_INCREMENT ,PRIMARY KEY (`ID`)" &
 ")"
             Call RunSql(SqlStr)
         End If

@@ -289,6 +289,7 @@ Partial Friend Class frmForm49A
                 "[Name] [nvarchar](max) NULL," &
                 "[VerifyDate] [nvarchar](10) NULL," &
                 "[MotherIsSingleParent] [nvarchar](5) NULL," &
+                "[Capacity] [nvarchar](500) NULL," &
                 "CONSTRAINT [PK_" & strTableName & "] PRIMARY KEY CLUSTERED " &
                 "( [ID] Asc )WITH (PAD_INDEX  = OFF, STATISTICS_NORECOMPUTE  = OFF, IGNORE_DUP_KEY = OFF, ALLOW_ROW_LOCKS  = ON, ALLOW_PAGE_LOCKS  = ON) ON [PRIMARY]) ON [PRIMARY]"
                 Connect.RunSql(strSQL)
@@ -392,6 +393,7 @@ Partial Friend Class frmForm49A
                 "ProofDOB nvarchar(500) NULL," &
                 "Name nvarchar(500) NULL," &
                 "VerifyDate nvarchar(10) NULL,MotherIsSingleParent nvarchar(5) NULL ," &
+                "Capacity nvarchar(500) NULL," &
                 "PRIMARY KEY (`ID`));"
                 Connect.RunSqlResumeNext(strSQL)
 

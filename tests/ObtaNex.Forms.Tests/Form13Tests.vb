@@ -35,4 +35,35 @@ Public Class Form13Tests
         Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error"))
         CloseForm("frmForm13")
     End Sub
+
+    ' The schedules of interest on securities, lottery commission, rent and immovable property
+    ' show the columns their save and load read; what is typed is saved, read back and printed.
+    <Fact>
+    Public Sub Form13_ScheduleGridsShowTheirColumnsAndKeepWhatIsTyped()
+        TheAssessee()
+        Dim f = OpenByMenu("Form13ToolStripMenuItem_Click", "frmForm13")
+        Dim grids = {(1, "sprIntOnSecurities", {"GOVT BONDS 2030", "10", "15/06/2026", "100000", "7000"}),
+                     (5, "sprLotteryCommission", {"LOTTERY AGENT", "5000"}), (9, "sprRent", {"TENANT ONE", "120000"}),
+                     (11, "sprImmovableProperty", {"COLLECTOR PUNE", "900000"})}
+        Dim seen = WatchSheetPrints()
+        For Each saved In {False, True}
+            Ui.Run(Sub()
+                       Field(Of RadioButton)(f, "radTDS").Checked = True
+                       For Each g In grids
+                           Field(Of ComboBox)(f, "cboIncomeSource").SelectedIndex = g.Item1
+                           Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, g.Item2 & "_Sheet1")
+                           Assert.Equal(g.Item3.Length, sheet.ColumnCount)
+                           Assert.StartsWith(If(g.Item1 = 1, "Description", "Name and address"), sheet.Columns(0).Label)
+                           For c = 0 To g.Item3.Length - 1
+                               If saved Then Assert.Equal(g.Item3(c), sheet.Cells(0, c).Text) Else sheet.Cells(0, c).Text = g.Item3(c)
+                           Next
+                           If saved Then Press(f, "btnPreviewAnnexureI")
+                       Next
+                       If Not saved Then Press(f, "btnSave")
+                   End Sub)
+        Next
+        Assert.Equal(4, seen.Where(Function(d) d = "PrintPreviewDialog").Count())
+        Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error"))
+        CloseForm("frmForm13")
+    End Sub
 End Class

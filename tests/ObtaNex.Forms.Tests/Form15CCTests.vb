@@ -47,4 +47,21 @@ Public Class Form15CCTests
         File.Delete(xml)
         CloseForm("frmForm15CC")
     End Sub
+
+    ' On a new database (the form makes its table when it opens) a remittee's full name is kept.
+    <Fact>
+    Public Sub RemitteeName_IsKeptInFullTheFirstTime()
+        Dim no = TheAssessee()
+        Sql("Drop Table If Exists TDS_Form15CCDetails")
+        Dim f = OpenByMenu("ToolStripMenuItem7_Click_2", "frmForm15CC")
+        Ui.Run(Sub()
+                   Dim row = {"Remitter One", "Yes", "ABCPR1234K", "Remittee With A Long Name", "", "1000"}
+                   For c = 0 To 5
+                       Field(Of FarPoint.Win.Spread.SheetView)(f, "sprChallan_Sheet1").Cells(0, c).Text = row(c)
+                   Next
+                   Click(f, "btnSave_Click")
+               End Sub)
+        Assert.Equal("Remittee With A Long Name", CStr(Sql("Select RemitteeName from TDS_Form15CCDetails where AssesseeNo=" & no)))
+        CloseForm("frmForm15CC")
+    End Sub
 End Class

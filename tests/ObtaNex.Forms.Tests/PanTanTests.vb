@@ -25,6 +25,21 @@ Public Class PanTanTests
         CloseForm("frmPrint")
         CloseForm(form)
     End Sub
+
+    ' On a new database (the form makes its table when it opens) 49A's first save is kept.
+    <Fact>
+    Public Sub Form49A_IsSavedTheFirstTime()
+        Dim no = TheAssessee()
+        Sql("Drop Table If Exists TDS_Form49A")
+        Dim f = OpenByMenu("PANFormToolStripMenuItem_Click", "frmForm49A")
+        Ui.Run(Sub()
+                   Press(f, "btnNew")
+                   SetText(f, "txtAbbreviation", "FIRST APPLICANT")
+                   Press(f, "btnSave")
+               End Sub)
+        Assert.True(Sql("Select AssesseeNo from TDS_Form49A where AssesseeNo=" & no & " and CardName='FIRST APPLICANT'") IsNot Nothing, String.Join(" | ", Ui.Messages))
+        CloseForm("frmForm49A")
+    End Sub
 End Class
 
 ' The PAN applications keep a name for the card: without one nothing is saved.

@@ -121,4 +121,30 @@ Public Class CertificateTests
                            End Function)
         Assert.Equal({"FIRST BUYER", "SECOND BUYER"}, names)
     End Sub
+
+    ' On a new database (the form makes its table when it opens) a saved certificate is edited.
+    <Fact>
+    Public Sub Form27D_IsEditedTheFirstTime()
+        Dim no = NewAssessee()
+        Sql("Drop Table If Exists TDS_Form27D")
+        Ui.Run(Sub() Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form27DToolStripMenuItem").PerformClick())
+        Dim f = OpenForm("frmForm27D")
+        Ui.Messages.Clear()
+        Ui.Run(Sub()
+                   Field(Of RadioButton)(f, "radManual").Checked = True
+                   For Each buyer In {"FIRST BUYER", "SECOND BUYER"}
+                       Click(f, "btnGenerateCertificate_Click")
+                       Field(Of Control)(f, "txtDeducteeName").Text = buyer
+                       Click(f, "btnSave_Click")
+                   Next
+                   ' The second certificate is chosen from the saved list, renamed and saved again.
+                   Field(Of ComboBox)(f, "cboCertificateList").SelectedIndex = 1
+                   Field(Of Control)(f, "txtDeducteeName").Text = "RENAMED BUYER"
+                   Click(f, "btnSave_Click")
+                   f.Close()
+               End Sub)
+        Assert.True(Ui.Messages.Count = 0, String.Join(" | ", Ui.Messages))
+        Assert.Equal("RENAMED BUYER", CStr(Sql("Select DeducteeName From TDS_Form27D Where AssesseeNo=" & no & " And CertificateID=2")))
+        Assert.Equal(2L, CLng(Sql("Select Count(*) From TDS_Form27D Where AssesseeNo=" & no)))
+    End Sub
 End Class
