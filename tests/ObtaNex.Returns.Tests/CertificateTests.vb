@@ -86,16 +86,7 @@ Public Class CertificateTests
     <Fact>
     Public Sub Form16A_GeneratedFromThe27QReturn()
         Dim no = NewAssessee()
-        SaveQuarter("lbl27Q1_Click", "frmNonSalaryNonResidence", 1000,
-                    Sub(sheet, fy)
-                        sheet.Cells(2, 1).Value = "OVERSEAS LICENSOR"
-                        sheet.Cells(0, 1).Value = "20/06/" & fy.Substring(0, 4)
-                        sheet.Cells(1, 1).Value = "20/06/" & fy.Substring(0, 4)
-                        sheet.Cells(3, 1).Value = "Royalty"
-                        sheet.Cells(3, 5).Value = "AAACL5678L"
-                        sheet.Cells(5, 1).Value = 80000
-                        sheet.Cells(3, 3).Value = 1000
-                    End Sub)
+        Save27QQuarter(1000)
         Dim where = Generate16A(no, "rad27Q", "27Q")
         Assert.True("1000" = CStr(Sql("Select TotalTaxDeducted From TDS_Form16A Where AssesseeNo=" & no & " And CertificateGeneratedFrom='27Q'")), String.Join(" | ", Ui.Messages))
         Assert.Equal("0510001", CStr(Sql("Select BankBranchCode From TDS_Form16A_AnnexureII" & where)))
@@ -116,9 +107,12 @@ Public Class CertificateTests
         Return " Where AssesseeNo=" & no & " And CertificateID=(Select CertificateID From TDS_Form16A Where AssesseeNo=" & no & " And CertificateGeneratedFrom='" & source & "')"
     End Function
 
+    ' On a new database (the form makes its table when it opens): two manual certificates saved apart,
+    ' the second chosen from the saved list, renamed and saved again, and both previewed.
     <Fact>
-    Public Sub Form27D_TwoManualCertificatesSavedApartAndPreviewed()
+    Public Sub Form27D_TwoManualCertificatesSavedApartEditedAndPreviewed()
         Dim no = NewAssessee()
+        Sql("Drop Table If Exists TDS_Form27D")
         Ui.Run(Sub() Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form27DToolStripMenuItem").PerformClick())
         Dim f = OpenForm("frmForm27D")
         Ui.Messages.Clear()
@@ -130,9 +124,12 @@ Public Class CertificateTests
                        Field(Of Control)(f, "txtTotalTaxDeducted").Text = "1000"
                        Click(f, "btnSave_Click")
                    Next
+                   Field(Of ComboBox)(f, "cboCertificateList").SelectedIndex = 1
+                   Field(Of Control)(f, "txtDeducteeName").Text = "RENAMED BUYER"
+                   Click(f, "btnSave_Click")
                End Sub)
         Assert.True(Ui.Messages.Count = 0, String.Join(" | ", Ui.Messages))
-        Assert.Equal(2L, CLng(Sql("Select Count(Distinct CertificateID) From TDS_Form27D Where AssesseeNo=" & no & " And CertificateGeneratedFrom='Others'")))
+        Assert.Equal(2L, CLng(Sql("Select Count(*) From TDS_Form27D Where AssesseeNo=" & no & " And CertificateGeneratedFrom='Others'")))
         ' The report is given both certificates (the stand-in keeps its data tables).
         Dim names = Ui.Run(Function()
                                Click(f, "btnPreview_Click")
@@ -142,32 +139,6 @@ Public Class CertificateTests
                                f.Close()
                                Return tables(0).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("DeducteeName"))).ToArray()
                            End Function)
-        Assert.Equal({"FIRST BUYER", "SECOND BUYER"}, names)
-    End Sub
-
-    ' On a new database (the form makes its table when it opens) a saved certificate is edited.
-    <Fact>
-    Public Sub Form27D_IsEditedTheFirstTime()
-        Dim no = NewAssessee()
-        Sql("Drop Table If Exists TDS_Form27D")
-        Ui.Run(Sub() Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form27DToolStripMenuItem").PerformClick())
-        Dim f = OpenForm("frmForm27D")
-        Ui.Messages.Clear()
-        Ui.Run(Sub()
-                   Field(Of RadioButton)(f, "radManual").Checked = True
-                   For Each buyer In {"FIRST BUYER", "SECOND BUYER"}
-                       Click(f, "btnGenerateCertificate_Click")
-                       Field(Of Control)(f, "txtDeducteeName").Text = buyer
-                       Click(f, "btnSave_Click")
-                   Next
-                   ' The second certificate is chosen from the saved list, renamed and saved again.
-                   Field(Of ComboBox)(f, "cboCertificateList").SelectedIndex = 1
-                   Field(Of Control)(f, "txtDeducteeName").Text = "RENAMED BUYER"
-                   Click(f, "btnSave_Click")
-                   f.Close()
-               End Sub)
-        Assert.True(Ui.Messages.Count = 0, String.Join(" | ", Ui.Messages))
-        Assert.Equal("RENAMED BUYER", CStr(Sql("Select DeducteeName From TDS_Form27D Where AssesseeNo=" & no & " And CertificateID=2")))
-        Assert.Equal(2L, CLng(Sql("Select Count(*) From TDS_Form27D Where AssesseeNo=" & no)))
+        Assert.Equal({"FIRST BUYER", "RENAMED BUYER"}, names)
     End Sub
 End Class

@@ -37,16 +37,7 @@ Public Class ReturnReaderTests
     <Fact>
     Public Sub Form16A_CorporateNonResidentRouteGeneratesFromThe27QReturn()
         Dim no = NewAssessee()
-        SaveQuarter("lbl27Q1_Click", "frmNonSalaryNonResidence", 8000,
-                    Sub(sheet, fy)
-                        sheet.Cells(2, 1).Value = "OVERSEAS LICENSOR"
-                        sheet.Cells(0, 1).Value = "20/06/" & fy.Substring(0, 4)
-                        sheet.Cells(1, 1).Value = "20/06/" & fy.Substring(0, 4)
-                        sheet.Cells(3, 1).Value = "Royalty"
-                        sheet.Cells(3, 5).Value = "AAACL5678L"
-                        sheet.Cells(5, 1).Value = 80000
-                        sheet.Cells(3, 3).Value = 8000
-                    End Sub)
+        Save27QQuarter(8000)
         GenerateOnCorporateEdition(Sub(f) Field(Of RadioButton)(f, "radCorporateNonResidance").PerformClick())
         Dim where = " From TDS_Form16A Where AssesseeNo=" & no & " And CertificateGeneratedFrom='NonResidenceComputation'"
         Assert.True("8000" = CStr(Sql("Select TotalTaxDeducted" & where)), String.Join(" | ", Ui.Messages))

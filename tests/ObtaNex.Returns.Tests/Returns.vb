@@ -80,6 +80,20 @@ Public Module Returns
         Return Ui.Run(Function() Field(Of Control)(f, "lblFY").Text)
     End Function
 
+    ''' <summary>Saves a first-quarter 27Q row (royalty of 80000 to an overseas licensor) with the tax and its challan.</summary>
+    Public Sub Save27QQuarter(tax As Integer)
+        SaveQuarter("lbl27Q1_Click", "frmNonSalaryNonResidence", tax,
+                    Sub(sheet, fy)
+                        sheet.Cells(2, 1).Value = "OVERSEAS LICENSOR"
+                        sheet.Cells(0, 1).Value = "20/06/" & fy.Substring(0, 4)
+                        sheet.Cells(1, 1).Value = "20/06/" & fy.Substring(0, 4)
+                        sheet.Cells(3, 1).Value = "Royalty"
+                        sheet.Cells(3, 5).Value = "AAACL5678L"
+                        sheet.Cells(5, 1).Value = 80000
+                        sheet.Cells(3, 3).Value = tax
+                    End Sub)
+    End Sub
+
     ''' <summary>Runs the action on the UI thread; an input box it opens is closed, left at its default.</summary>
     Public Sub LeavingInputBoxes(action As Action)
         Dim before = Ui.DialogHandler
