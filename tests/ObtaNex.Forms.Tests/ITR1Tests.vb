@@ -1,5 +1,5 @@
 ' Job 6 (ITR-1): the return from its menu item (AY 2016-17) for an individual assessee: filled and
-' previewed as a PDF written on the blank form.
+' previewed as a PDF written on the blank form, every page it writes merged.
 Public Class ITR1Tests
     <Fact>
     Public Sub Return_IsPreviewedAsPdf()
@@ -11,28 +11,37 @@ Public Class ITR1Tests
                    SetText(f, "txtFirstName", "Ramesh")
                    SetText(f, "txtLastName", "Filer")
                    SetText(f, "txtPAN", "ABCPF1234K")
+                   Field(Of FarPoint.Win.Spread.SheetView)(f, "sprTCS_Sheet1").Cells(0, 1).Text = "PNET22222C"
                    Click(f, "btnPreview_Click")
                End Sub)
         Assert.True(File.Exists(pdf), "no PDF; messages: " & String.Join(" | ", Ui.Messages))
         Using doc = UglyToad.PdfPig.PdfDocument.Open(pdf)
             Assert.Contains("RAMESH", doc.GetPage(1).Text)
+            Assert.Equal(4, doc.NumberOfPages)
+            Assert.Contains("PNET22222C", doc.GetPage(3).Text)
         End Using
         Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error"))
         CloseForm("frmITR1")
     End Sub
 End Class
 
-' Job 6 (ITR-1): the salary TDS schedule keeps each employer's TAN in its column when saved and
-' opened again.
-Public Class ITR1TDSTests
+' Job 6 (ITR-1): the salary TDS schedule (each employer's TAN in its column), two taxes-paid and two
+' TCS rows are kept by Save and come back when the return is opened again.
+Public Class ITR1ScheduleTests
     <Fact>
-    Public Sub Employers_KeepTheirTAN()
+    Public Sub Schedules_AreKept()
         Dim no = TheAssessee()
         Dim f = OpenByMenu("ToolStripMenuItem9_Click", "frmITR1")
         Ui.Run(Sub()
                    Dim s = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprTDS1_Sheet1")
                    s.Cells(0, 1).Text = "PNEA11111B" : s.Cells(0, 2).Text = "First Employer" : s.Cells(0, 3).Value = 300000 : s.Cells(0, 4).Value = 4500
                    s.Cells(1, 1).Text = "PNEA22222C" : s.Cells(1, 2).Text = "Second Employer" : s.Cells(1, 3).Value = 200000 : s.Cells(1, 4).Value = 4800
+                   Dim it = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprIT_Sheet1")
+                   Dim tcs = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprTCS_Sheet1")
+                   For r = 0 To 1
+                       it.Cells(r, 1).Text = "Adv. Tax" : it.Cells(r, 2).Text = "639000" & r : it.Cells(r, 3).Text = "15/06/2016" : it.Cells(r, 4).Text = "1234" & r : it.Cells(r, 5).Value = 1000 + r
+                       tcs.Cells(r, 1).Text = "PNET1111" & r & "B" : tcs.Cells(r, 2).Text = "Collector " & r : tcs.Cells(r, 3).Value = 700 : tcs.Cells(r, 4).Value = 600 + r : tcs.Cells(r, 5).Value = 100
+                   Next
                    Press(f, "btnSave")
                End Sub)
         Assert.Equal(2L, CLng(Sql("Select count(*) from TDS_ITRScheduleTDS1 where AssesseeNo=" & no & " and TAN in ('PNEA11111B','PNEA22222C')")))
@@ -42,57 +51,12 @@ Public Class ITR1TDSTests
                    Dim s = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprTDS1_Sheet1")
                    Assert.Equal({"PNEA11111B", "First Employer", "PNEA22222C", "Second Employer"}, {s.Cells(0, 1).Text, s.Cells(0, 2).Text, s.Cells(1, 1).Text, s.Cells(1, 2).Text})
                    Assert.Equal("9300", Field(Of Control)(f, "txtTotalTDS1").Text)
-               End Sub)
-        Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error"))
-        CloseForm("frmITR1")
-    End Sub
-End Class
-
-' Job 6 (ITR-1): two taxes-paid and two TCS rows are kept by Save and come back when the return is
-' opened again.
-Public Class ITR1TaxesPaidTests
-    <Fact>
-    Public Sub TaxesPaidAndTCS_AreKept()
-        Dim no = TheAssessee()
-        Dim f = OpenByMenu("ToolStripMenuItem9_Click", "frmITR1")
-        Ui.Run(Sub()
-                   Dim it = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprIT_Sheet1")
-                   Dim tcs = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprTCS_Sheet1")
-                   For r = 0 To 1
-                       it.Cells(r, 1).Text = "Adv. Tax" : it.Cells(r, 2).Text = "639000" & r : it.Cells(r, 3).Text = "15/06/2016" : it.Cells(r, 4).Text = "1234" & r : it.Cells(r, 5).Value = 1000 + r
-                       tcs.Cells(r, 1).Text = "PNET1111" & r & "B" : tcs.Cells(r, 2).Text = "Collector " & r : tcs.Cells(r, 3).Value = 700 : tcs.Cells(r, 4).Value = 600 + r : tcs.Cells(r, 5).Value = 100
-                   Next
-                   Press(f, "btnSave")
-               End Sub)
-        CloseForm("frmITR1")
-        f = OpenByMenu("ToolStripMenuItem9_Click", "frmITR1")
-        Ui.Run(Sub()
                    Dim it = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprIT_Sheet1")
                    Dim tcs = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprTCS_Sheet1")
                    Assert.Equal({"6390000", "6390001", "PNET11110B", "Collector 1"}, {it.Cells(0, 2).Text, it.Cells(1, 2).Text, tcs.Cells(0, 1).Text, tcs.Cells(1, 2).Text})
                    Assert.Equal({"2001", "1201"}, {Field(Of Control)(f, "txtAdvTotal").Text, Field(Of Control)(f, "txtTotalTCS").Text})
                End Sub)
         Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error"))
-        CloseForm("frmITR1")
-    End Sub
-End Class
-
-' Job 6 (ITR-1): the preview merges every page it writes, not page 1 alone.
-Public Class ITR1PrintTests
-    <Fact>
-    Public Sub Preview_MergesAllPages()
-        TheAssessee()
-        Dim f = OpenByMenu("ToolStripMenuItem9_Click", "frmITR1")
-        Dim pdf = Path.Combine(Application.StartupPath, "Temp", SystemInformation.ComputerName, "ITR1_2016-F.pdf")
-        File.Delete(pdf)
-        Ui.Run(Sub()
-                   Field(Of FarPoint.Win.Spread.SheetView)(f, "sprTCS_Sheet1").Cells(0, 1).Text = "PNET22222C"
-                   Click(f, "btnPreview_Click")
-               End Sub)
-        Using doc = UglyToad.PdfPig.PdfDocument.Open(pdf)
-            Assert.Equal(4, doc.NumberOfPages)
-            Assert.Contains("PNET22222C", doc.GetPage(3).Text)
-        End Using
         CloseForm("frmITR1")
     End Sub
 End Class
