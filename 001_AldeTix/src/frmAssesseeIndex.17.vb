@@ -68,14 +68,14 @@ Partial Public Class frmAssesseeIndex
         ' that the exit came from this button.
         blnExitFromExitButton = True
         If blnAskForBackup = True Then
-            ' Non-admin users without Backup permission are sent to Application.Exit before the
-            ' backup question is asked. Admins, or users when password security is off, always
-            ' reach the prompt.
+            ' Non-admin users without Backup permission end the program before the backup
+            ' question is asked. Admins, or users when password security is off, always reach the
+            ' prompt.
             If blnEnablePasswordSecurity = True And strAccessLevel <> "Admin" Then
                 Dim strPermission As String = ""
                 strPermission = GetModulePermission("Backup")
                 If strPermission = "No" Then
-                    Application.Exit()
+                    End
                 End If
             End If
             If blnIsMySql = False Then
@@ -121,11 +121,11 @@ Partial Public Class frmAssesseeIndex
             End If
         Else
             If MsgBox("Do you want to close the Software?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-                Application.Exit()
+                End
             End If
         End If
-        ' Application.Exit returns to this method, so this line runs on every path except Cancel.
-        ' That includes after an exit and after the user declines to close.
+        ' Application.Exit returns to this method, so this line runs on every path that neither
+        ' ends nor cancels, and after the user declines to close.
         AddUpdateApplicationSetting("LastSeenDateTime", DateTime.Now)
     End Sub
     Private Sub btnExit_MouseHover(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.MouseHover

@@ -67,6 +67,9 @@ Partial Public Class frmTDSReportFor3CD
                     dRow.Item("SectionCode") = "206C"
                 Case "92A", "92B", "92C"
                     dRow.Item("SectionCode") = "192"
+                ' Form 140's return codes ("94C") are listed under their section (194C).
+                Case Else
+                    If lst26QSec.Contains("1" & strSectionCode.Trim) Then dRow.Item("SectionCode") = "1" & strSectionCode.Trim
             End Select
             ' Math.Round without a mode rounds halves to even: 1250.5 becomes 1250, and 1251.5
             ' becomes 1252.

@@ -204,7 +204,8 @@ Err_Hand:
         Dim dtAdp As New SqlDataAdapter
         Dim dtTable As New DataTable
         ' The same trimmed-lookup rule as the salary method applies here, against lst26QSec.
-        If lst26QSec.Contains(strSection.Trim) Then
+        ' 001's Form 140 saves a section as its return code ("94C" for 194C).
+        If lst26QSec.Contains(strSection.Trim) Or lst26QSec.Contains("1" & strSection.Trim) Then
             If CheckTableExist(strNonSalaryComputationTable) = True Then
 
                 Dim strSQl As String

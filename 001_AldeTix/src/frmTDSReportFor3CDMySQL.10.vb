@@ -58,6 +58,10 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 Case "92A", "92B", "92C"
                     drNewRow.Item("SectionCode") = "192"
 
+                ' Form 140's return codes ("94C") are listed under their section (194C).
+                Case Else
+                    If lst26QSec.Contains("1" & strSectionCode.Trim) Then drNewRow.Item("SectionCode") = "1" & strSectionCode.Trim
+
             End Select
 
             ' Math.Round with no mode rounds halves to even, so 2.5 becomes 2 and 3.5 becomes 4.

@@ -51,8 +51,8 @@ Partial Public Class frmTDSReportFor3CDMySQL
         Dim dtMyDataTableMySql As New DataTable
 
         ' Only the trimmed section is looked up, but the untrimmed value is bound as the query
-        ' parameter.
-        If lst26QSec.Contains(strSection.Trim) Then
+        ' parameter. 001's Form 140 saves a section as its return code ("94C" for 194C).
+        If lst26QSec.Contains(strSection.Trim) Or lst26QSec.Contains("1" & strSection.Trim) Then
             ' The table name is spliced into the SQL text because identifiers cannot be bound as
             ' parameters. This check skips all totals when the table is absent.
             If GalreRen_TDS.CheckTableExist(strNonSalaryComputationTable) Then

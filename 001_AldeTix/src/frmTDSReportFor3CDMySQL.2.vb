@@ -168,29 +168,28 @@ L1:
 
         LoadStatus()
 
-        ' 006's computation tables use lblFY.Text as shown, without replacing the hyphen.
-        strSalaryComputationTable = "TDS_SalaryTDSTransaction_" & lblFY.Text
-        strNonSalaryComputationTable = "TDS_NonSalaryTDSTransaction_" & lblFY.Text
-        strNonResidentComputationTable = "TDS_NonResidentTDSTransaction_" & lblFY.Text
-        strTCSComputationTable = "TDS_NonSalaryTCSTransaction_" & lblFY.Text
-
-        ' The return forms keep a year's rows in one table, each row marked with its quarter: 001's
-        ' Forms 138/140/144/143 name it with the year's "_", 006's 24Q/26Q/27Q/27EQ forms with the
-        ' year as shown. Each quarter is read from it under the column names the statements below
-        ' use, and its challans from TDS_ComputationChallan, those its rows are tagged to
-        ' (TagedChallanID). Form 140 saves a section as its return code ("94C" for 194C), which is
-        ' read under the section the report lists.
+        ' The computation forms keep a year's rows in one table, each row marked with its quarter,
+        ' and the return forms read the same table: 001's Forms 138/140/144/143 name it with the
+        ' year's "_", 006's 24Q/26Q/27Q/27EQ forms with the year as shown. Each quarter is read from
+        ' it under the column names the statements below use, and its challans from
+        ' TDS_ComputationChallan, those its rows are tagged to (TagedChallanID). Form 140 saves a
+        ' section as its return code ("94C" for 194C), which is read under the section the report
+        ' lists.
         If Me.GetType.Namespace = "ObtaNex" Then
-            strYearTable24Q = strSalaryComputationTable
-            strYearTable26Q = strNonSalaryComputationTable
-            strYearTable27Q = strNonResidentComputationTable
-            strYearTable27EQ = strTCSComputationTable
+            strSalaryComputationTable = "TDS_SalaryTDSTransaction_" & lblFY.Text
+            strNonSalaryComputationTable = "TDS_NonSalaryTDSTransaction_" & lblFY.Text
+            strNonResidentComputationTable = "TDS_NonResidentTDSTransaction_" & lblFY.Text
+            strTCSComputationTable = "TDS_NonSalaryTCSTransaction_" & lblFY.Text
         Else
-            strYearTable24Q = "TDSForm138_SalaryTDSTransaction_" & lblFY.Text.Replace("-", "_")
-            strYearTable26Q = "TDSForm140_NonSalaryTDSTransaction_" & lblFY.Text.Replace("-", "_")
-            strYearTable27Q = "TDSForm144_NonResidentTDSTransaction_" & lblFY.Text.Replace("-", "_")
-            strYearTable27EQ = "TDSForm143_NonSalaryTCSTransaction_" & lblFY.Text.Replace("-", "_")
+            strSalaryComputationTable = "TDSForm138_SalaryTDSTransaction_" & lblFY.Text.Replace("-", "_")
+            strNonSalaryComputationTable = "TDSForm140_NonSalaryTDSTransaction_" & lblFY.Text.Replace("-", "_")
+            strNonResidentComputationTable = "TDSForm144_NonResidentTDSTransaction_" & lblFY.Text.Replace("-", "_")
+            strTCSComputationTable = "TDSForm143_NonSalaryTCSTransaction_" & lblFY.Text.Replace("-", "_")
         End If
+        strYearTable24Q = strSalaryComputationTable
+        strYearTable26Q = strNonSalaryComputationTable
+        strYearTable27Q = strNonResidentComputationTable
+        strYearTable27EQ = strTCSComputationTable
         Dim str24Q As String = "(Select AssesseeNo, ReturnType, UpdationMode, TDSSection As SectionCode, AmountPaid, ReasonForDeduction As Reason, TotalTDS As TotalTDSDeducted, TagedChallanID As ChallanNo From `" & strYearTable24Q & "` Where Quarter = '"
         Dim str26Q As String = "(Select AssesseeNo, ReturnType, UpdationMode, If(TDSSection Like '9%', Concat('1', TDSSection), TDSSection) As SectionCode, AmountPaid As AmountOfPayment, ReasonForDeduction As ReasonForNonDed, TotalTDS As TotalTaxDeducted, TagedChallanID As ChallanRowNo From `" & strYearTable26Q & "` Where Quarter = '"
         Dim str27Q As String = "(Select AssesseeNo, ReturnType, UpdationMode, TDSSection As SectionCode, AmountPaid As AmountOfPayment, ReasonForDeduction As ReasonForNonDed, TotalTDS As TotalTaxDeducted, TagedChallanID As ChallanRowNo From `" & strYearTable27Q & "` Where Quarter = '"

@@ -15,13 +15,13 @@ Partial Public Class frmAssesseeIndex
         blnExitFromExitButton = True
 
         If blnAskForBackup Then
-            ' With password security on, a non-admin user without Backup permission gets
-            ' Application.Exit here.
+            ' With password security on, a non-admin user without Backup permission ends the
+            ' program here.
             If blnEnablePasswordSecurity And strAccessLevel <> "Admin" Then
                 Dim strData As String = ""
                 strData = GetModulePermission("Backup")
                 If strData = "No" Then
-                    Application.Exit()
+                    End
                 End If
             End If
             If Not blnIsMySql Then
@@ -76,13 +76,13 @@ Partial Public Class frmAssesseeIndex
         Else
             Select Case MsgBox("Do you want to close the Software?", MsgBoxStyle.Question + MsgBoxStyle.YesNo)
                 Case MsgBoxResult.Yes
-                    Application.Exit()
+                    End
             End Select
 
         End If
 
-        ' Application.Exit returns to this method, so this line runs on every path except Cancel,
-        ' including after an exit was requested.
+        ' Application.Exit returns to this method, so this line runs on every path that neither
+        ' ends nor cancels, including after an exit was requested.
         AddUpdateApplicationSetting("LastSeenDateTime", Date.Now)
 
     End Sub

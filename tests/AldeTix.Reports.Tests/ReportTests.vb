@@ -137,8 +137,11 @@ Public Class ReportTests
         End Try
     End Sub
 
-    <Fact>
-    Public Sub TDSReportFor3CDShowsTheForm140ReturnUnderItsSection()
+    ''' <summary>Either source, the return form (0) or the computation (1), reads Form 140's year table.</summary>
+    <Theory>
+    <InlineData(0)>
+    <InlineData(1)>
+    Public Sub TDSReportFor3CDShowsTheForm140ReturnUnderItsSection(source As Integer)
         Dim no = Deductor.Selected()
         ' Two 94C rows of Q1 saved through Form 140 and tagged to their challan, the quarter ticked.
         TaggedChallan(no)
@@ -149,7 +152,7 @@ Public Class ReportTests
             Dim rows = Ui.Run(Function()
                                   Dim f = DefaultForm("frmTDSReportFor3CDMySQL")
                                   Ctl(Of ComboBox)(f, "cboReportType").SelectedIndex = 0
-                                  Ctl(Of ComboBox)(f, "cboGenerateFrom").SelectedIndex = 0
+                                  Ctl(Of ComboBox)(f, "cboGenerateFrom").SelectedIndex = source
                                   Ctl(Of Button)(f, "btnGenerateTDSSummaryReport").PerformClick()
                                   Dim sheet = Field(Of SheetView)(f, "sprTDSReport_Sheet1")
                                   Return Enumerable.Range(0, sheet.RowCount).Select(Function(r) Texts(sheet, r)).ToList()

@@ -17,11 +17,13 @@ Public Class ExitTests
 
     ''' <summary>
     ''' The client list's Exit ends the process, so it is pressed in a process of its own: this
-    ''' assembly run as a program (Main below) with the answer to the backup offer.
+    ''' assembly run as a program (Main below) with the answer to the backup offer, or with the
+    ''' offer switched off ("Off": Yes to the close question).
     ''' </summary>
     <Theory>
     <InlineData("No")>
     <InlineData("Yes")>
+    <InlineData("Off")>
     Public Sub ClientListExit_EndsTheProgramWhicheverTheAnswerToTheBackupOffer(answer As String)
         Dim run As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "AldeTix.Tests.exe") & """ " & answer) With {.UseShellExecute = False, .RedirectStandardError = True}
         Using p = Process.Start(run)
@@ -33,8 +35,9 @@ Public Class ExitTests
 
     Public Shared Sub Main(args As String())
         Program.Start()
+        If args(0) = "Off" Then SetGlobal("blnAskForBackup", False)
         ' Yes is followed by the offer to change the backup path (No: the path already set is used).
-        Ui.Answers.Enqueue(If(args(0) = "Yes", DialogResult.Yes, DialogResult.No))
+        Ui.Answers.Enqueue(If(args(0) = "No", DialogResult.No, DialogResult.Yes))
         Ui.Answers.Enqueue(DialogResult.No)
         Ui.Run(Sub() Ctl(Of Button)(DefaultForm("frmAssesseeIndex"), "btnExit").PerformClick(), 60)
     End Sub

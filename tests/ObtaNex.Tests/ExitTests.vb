@@ -27,4 +27,25 @@ Public Class ExitTests
         Assert.True(Ui.Run(Function() DefaultForm("frmAssesseeIndex").Visible AndAlso DefaultForm("MDIParent1").Visible))
         Assert.False(CBool(GlobalValue("blnExitFromExitButton")))
     End Sub
+
+    ''' <summary>
+    ''' Yes to the close question, the backup option off, ends the process: it is answered in a
+    ''' process of its own, this assembly run as a program (Main below).
+    ''' </summary>
+    <Fact>
+    Public Sub Exit_WithoutTheBackupOption_EndsTheProgramOnYes()
+        Dim run As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ObtaNex.Tests.exe") & """") With {.UseShellExecute = False, .RedirectStandardError = True}
+        Using p = Process.Start(run)
+            Dim ended = p.WaitForExit(240000)
+            If Not ended Then p.Kill()
+            Assert.True(ended AndAlso p.ExitCode = 0, "the program did not end: " & p.StandardError.ReadToEnd())
+        End Using
+    End Sub
+
+    Public Shared Sub Main()
+        Program.Start()
+        SetGlobal("blnAskForBackup", False)
+        Ui.Answers.Enqueue(DialogResult.Yes)
+        ClickExit()
+    End Sub
 End Class

@@ -75,7 +75,9 @@ Public Module Program
         AddHandler AppDomain.CurrentDomain.ProcessExit, Sub()
                                                             If kept Is Nothing Then File.Delete(settings) Else File.WriteAllText(settings, kept)
                                                         End Sub
-        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ApplicationSetting.xml"), settings, True)
+        Dim shipped = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ApplicationSetting.xml")
+        ' Run as a program (ExitTests), the test assembly's folder is the program's own.
+        If settings <> shipped Then File.Copy(shipped, settings, True)
         ' The unlicensed demo asks to register (frmRegistrationNew): it is closed unregistered.
         Ui.DialogHandler = Function(f As Form)
                                If f.Name <> "frmRegistrationNew" Then Return False
