@@ -442,6 +442,18 @@ Partial Class frmITR1
         Me.sprBA.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprBA_Sheet1})
         Me.sprBA.Size = New System.Drawing.Size(900, 220)
         Me.sprBA.Name = "sprBA"
+        Me.sprBA_Sheet1.ColumnCount = 8
+        Me.sprBA_Sheet1.DataAutoHeadings = False
+        Me.sprBA_Sheet1.Columns.Get(0).Label = "ID"
+        Me.sprBA_Sheet1.Columns.Get(1).Label = "IFSC Code"
+        Me.sprBA_Sheet1.Columns.Get(2).Label = "Name of the Bank"
+        Me.sprBA_Sheet1.Columns.Get(3).Label = "Name of the Joint Holder"
+        Me.sprBA_Sheet1.Columns.Get(4).Label = "Account Number"
+        Me.sprBA_Sheet1.Columns.Get(5).Label = "Account Balance"
+        Me.sprBA_Sheet1.Columns.Get(6).Label = "Type of Account"
+        Me.sprBA_Sheet1.Columns.Get(7).Label = "Refund to this Account"
+        Me.sprBA_Sheet1.Columns.Get(0).Visible = False
+        Me.sprBA_Sheet1.Columns.Get(7).CellType = New FarPoint.Win.Spread.CellType.CheckBoxCellType()
         Me.txtTRPAmtPaid.Name = "txtTRPAmtPaid"
         Me.Label115.AutoSize = True
         Me.Label115.Name = "Label115"

@@ -146,17 +146,17 @@ Partial Public Class frmITR1
 
     ' Grid columns of the bank-account, tax-paid, TDS and TCS sheets.
     Private Enum enmITR1BankAccounts
-        IFSCCode = 0
-        BankName = 1
-        JointHolderName = 2
-        AccountNo = 3
-        AccountBalance = 4
-        AccountType = 5
-        TransferRefund = 6
-        Id = 7
+        Id = 0
+        IFSCCode = 1
+        BankName = 2
+        JointHolderName = 3
+        AccountNo = 4
+        AccountBalance = 5
+        AccountType = 6
+        TransferRefund = 7
     End Enum
-    ' The taxes-paid, TDS and TCS sheets hold the record's ID first (a hidden column), as their
-    ' loads bind the table and as the printed schedules and totals read them.
+    ' The bank-account, taxes-paid, TDS and TCS sheets hold the record's ID first (a hidden column),
+    ' where the loads put it and as the printed schedules, totals and row deletes read them.
     Private Enum enmITR1TaxesPaidIT
         Id = 0
         ITNatureOfPayment = 1

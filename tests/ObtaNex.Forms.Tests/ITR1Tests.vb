@@ -25,8 +25,9 @@ Public Class ITR1Tests
     End Sub
 End Class
 
-' Job 6 (ITR-1): the salary TDS schedule (each employer's TAN in its column), two taxes-paid and two
-' TCS rows are kept by Save and come back when the return is opened again.
+' Job 6 (ITR-1): a bank account (IFSC code, bank and account number in their columns), the salary TDS
+' schedule (each employer's TAN in its column), two taxes-paid and two TCS rows are kept by Save and
+' come back when the return is opened again.
 Public Class ITR1ScheduleTests
     <Fact>
     Public Sub Schedules_AreKept()
@@ -42,8 +43,11 @@ Public Class ITR1ScheduleTests
                        it.Cells(r, 1).Text = "Adv. Tax" : it.Cells(r, 2).Text = "639000" & r : it.Cells(r, 3).Text = "15/06/2016" : it.Cells(r, 4).Text = "1234" & r : it.Cells(r, 5).Value = 1000 + r
                        tcs.Cells(r, 1).Text = "PNET1111" & r & "B" : tcs.Cells(r, 2).Text = "Collector " & r : tcs.Cells(r, 3).Value = 700 : tcs.Cells(r, 4).Value = 600 + r : tcs.Cells(r, 5).Value = 100
                    Next
+                   Dim ba = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprBA_Sheet1")
+                   ba.Cells(0, 1).Text = "SBIN0001234" : ba.Cells(0, 2).Text = "State Bank" : ba.Cells(0, 4).Text = "11112222"
                    Press(f, "btnSave")
                End Sub)
+        Assert.Equal("SBIN0001234|State Bank|11112222", CStr(Sql("Select Concat(IFSCCode,'|',BankName,'|',AccountNo) from TDS_ITRScheduleBA where AssesseeNo=" & no)))
         Assert.Equal(2L, CLng(Sql("Select count(*) from TDS_ITRScheduleTDS1 where AssesseeNo=" & no & " and TAN in ('PNEA11111B','PNEA22222C')")))
         CloseForm("frmITR1")
         f = OpenByMenu("ToolStripMenuItem9_Click", "frmITR1")
