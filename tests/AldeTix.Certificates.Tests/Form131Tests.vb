@@ -22,21 +22,7 @@ Public Class Form131Tests
         ' one row of 1000 tax, a challan prepared for it.
         Returns.Clear(no)
         Sql("Delete From TDSForm144_NonResidentTDSTransaction_2026_2027 Where AssesseeNo=" & no)
-        Dim f = Ui.Run(Function()
-                           Click(Ctl(Of Label)(DefaultForm("frmAssesseeIndex"), "lbl27Q2"))
-                           Dim r = Deductor.Child("frm144_NonSalaryNonResidence")
-                           Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(r, "sprEntry_Sheet1")
-                           sheet.Cells(2, 1).Value = "OVERSEAS LICENSOR"
-                           sheet.Cells(3, 5).Value = "AAACL5678L"
-                           sheet.Cells(3, 1).Value = "195-Other sums payable to a non-resident"
-                           sheet.Cells(0, 1).Value = "20/08/2026"
-                           sheet.Cells(1, 1).Value = "20/08/2026"
-                           sheet.Cells(5, 1).Value = 50000
-                           sheet.Cells(3, 3).Value = 1000
-                           sheet.Cells(6, 3).Value = 1000
-                           Ctl(Of Button)(r, "btnF5").PerformClick()
-                           Return r
-                       End Function)
+        Dim f = Returns.Form144("lbl27Q2", "20/08/2026", 50000, 1000)
         Returns.PrepareChallan(f)
         Deductor.CloseChildren()
         Ui.Messages.Clear()

@@ -145,21 +145,7 @@ Public Class ChallanTests
         Sql("Delete From TDS_ComputationChallan Where AssesseeNo=" & no)
         ' A Form 144 quarter saved through the return: a deductee row (tax 5000) and a challan
         ' prepared for it, whose deposit is then raised to 8000 in its challan grid.
-        Dim f = Ui.Run(Function()
-                           Click(Ctl(Of Label)(DefaultForm("frmAssesseeIndex"), "lbl27Q1"))
-                           Dim r = Deductor.Child("frm144_NonSalaryNonResidence")
-                           Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(r, "sprEntry_Sheet1")
-                           sheet.Cells(2, 1).Value = "OVERSEAS LICENSOR"
-                           sheet.Cells(3, 5).Value = "AAACL5678L"
-                           sheet.Cells(3, 1).Value = "195-Other sums payable to a non-resident"
-                           sheet.Cells(0, 1).Value = "20/06/2026"
-                           sheet.Cells(1, 1).Value = "20/06/2026"
-                           sheet.Cells(5, 1).Value = 250000
-                           sheet.Cells(3, 3).Value = 5000
-                           sheet.Cells(6, 3).Value = 5000
-                           Ctl(Of Button)(r, "btnF5").PerformClick()
-                           Return r
-                       End Function)
+        Dim f = Returns.Form144("lbl27Q1", "20/06/2026", 250000, 5000)
         Returns.PrepareChallan(f)
         Ui.Run(Sub() Challans.Enter(f, "195", 8000, "07/07/2026"))
         Ui.Messages.Clear()

@@ -1,6 +1,6 @@
-' A Form 140 (26Q) quarter entered as the user does: the return opened from the client list's Q1
-' label, deductee rows typed into its entry grid and saved (F5), and a challan prepared for them
-' from the transaction list's menu.
+' A Form 140 (26Q) or Form 144 (27Q) quarter entered as the user does: the return opened from the
+' client list's quarter label, deductee rows typed into its entry grid and saved (F5), and a challan
+' prepared for them from the transaction list's menu.
 Public Module Returns
     Public Const Form140Table As String = "TDSForm140_NonSalaryTDSTransaction_2026_2027"
 
@@ -28,6 +28,25 @@ Public Module Returns
                               sheet.Cells(6, 3).Value = "Y"
                               Ctl(Of Button)(f, "btnF5").PerformClick()
                           Next
+                          Return f
+                      End Function)
+    End Function
+
+    ''' <summary>Opens Form 144 from the client list's label (e.g. lbl27Q1) and saves one 195 row of OVERSEAS LICENSOR, paid on the date, with its tax.</summary>
+    Public Function Form144(label As String, paidOn As String, paid As Integer, tax As Integer) As Form
+        Return Ui.Run(Function()
+                          Click(Ctl(Of Label)(DefaultForm("frmAssesseeIndex"), label))
+                          Dim f = Deductor.Child("frm144_NonSalaryNonResidence")
+                          Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprEntry_Sheet1")
+                          sheet.Cells(2, 1).Value = "OVERSEAS LICENSOR"
+                          sheet.Cells(3, 5).Value = "AAACL5678L"
+                          sheet.Cells(3, 1).Value = "195-Other sums payable to a non-resident"
+                          sheet.Cells(0, 1).Value = paidOn
+                          sheet.Cells(1, 1).Value = paidOn
+                          sheet.Cells(5, 1).Value = paid
+                          sheet.Cells(3, 3).Value = tax
+                          sheet.Cells(6, 3).Value = tax
+                          Ctl(Of Button)(f, "btnF5").PerformClick()
                           Return f
                       End Function)
     End Function
