@@ -81,6 +81,14 @@ Public Class CertificateTests
         Assert.True("7500" = CStr(Sql("Select TotalTaxDeducted From TDS_Form16A Where AssesseeNo=" & no & " And CertificateGeneratedFrom='26Q'")), String.Join(" | ", Ui.Messages))
         Assert.Equal("80000", CStr(Sql("Select Sum(AmountPaid) From TDS_Form16A_PaymentSummary" & where)))
         Assert.Equal("0510001", CStr(Sql("Select BankBranchCode From TDS_Form16A_AnnexureII" & where)))
+        ' Picked again from the saved-form list, the certificate fills the form that the preview prints.
+        Dim f = OpenForm("frmForm131_16A")
+        Ui.Run(Sub()
+                   Field(Of ComboBox)(f, "cboCertificateList").SelectedIndex = -1
+                   Field(Of ComboBox)(f, "cboCertificateList").SelectedIndex = 0
+               End Sub)
+        Assert.Equal(CStr(Sql("Select CertificateID From TDS_Form16A Where AssesseeNo=" & no & " And CertificateGeneratedFrom='26Q'")), Ui.Run(Function() Field(Of Control)(f, "lblCertificateID").Text))
+        Assert.Equal("SUPPLIER ONE", Ui.Run(Function() Field(Of Control)(f, "txtDeducteeName").Text))
     End Sub
 
     <Fact>
