@@ -1,5 +1,6 @@
-' The form came without its layout code: the plainest layout with the controls its code uses,
-' one after another in a scrolling panel (tab pages stay empty; menu items stand outside any strip).
+' The form came without its layout code: the plainest layout with the controls its code uses in a
+' scrolling panel, each captioned as the printed Form 15G reads (tab pages stay empty; menu items
+' stand outside any strip).
 Partial Class FrmForm15G
 
     Friend WithEvents pnlLayout As System.Windows.Forms.FlowLayoutPanel
@@ -155,35 +156,46 @@ Partial Class FrmForm15G
         Me.SuspendLayout()
         Me.Label102.AutoSize = True
         Me.Label102.Name = "Label102"
+        Me.Label102.Text = "PART II (to be filled by the person responsible for paying the income)"
         Me.Label50.AutoSize = True
         Me.Label50.Name = "Label50"
+        Me.Label50.Text = "Complete Address"
         Me.Label51.AutoSize = True
         Me.Label51.Name = "Label51"
+        Me.Label51.Text = "Name of the person responsible for paying"
         Me.txtNameOfPerson.Name = "txtNameOfPerson"
         Me.txtAddress.Name = "txtAddress"
         Me.Label52.AutoSize = True
         Me.Label52.Name = "Label52"
+        Me.Label52.Text = "Email"
         Me.txtEmail2.Name = "txtEmail2"
         Me.Label53.AutoSize = True
         Me.Label53.Name = "Label53"
+        Me.Label53.Text = "Amount of income paid"
         Me.txtAmountOfIncomePaid.Name = "txtAmountOfIncomePaid"
         Me.Label55.AutoSize = True
         Me.Label55.Name = "Label55"
+        Me.Label55.Text = "PAN of the person responsible for paying"
         Me.txtPanOfPerson.Name = "txtPanOfPerson"
         Me.Label56.AutoSize = True
         Me.Label56.Name = "Label56"
+        Me.Label56.Text = "Mobile No."
         Me.txtMobile2.Name = "txtMobile2"
         Me.Label60.AutoSize = True
         Me.Label60.Name = "Label60"
+        Me.Label60.Text = "Telephone No."
         Me.Label59.AutoSize = True
         Me.Label59.Name = "Label59"
+        Me.Label59.Text = "STD Code"
         Me.txtSTD2.Name = "txtSTD2"
         Me.txtTelephone2.Name = "txtTelephone2"
         Me.Label58.AutoSize = True
         Me.Label58.Name = "Label58"
+        Me.Label58.Text = "TAN of the person responsible for paying"
         Me.txtTANOfPerson.Name = "txtTANOfPerson"
         Me.Label57.AutoSize = True
         Me.Label57.Name = "Label57"
+        Me.Label57.Text = "Date on which Declaration is received"
         Me.txtDateOfDeclarationReceived.Name = "txtDateOfDeclarationReceived"
         Me.Label62.AutoSize = True
         Me.Label62.Name = "Label62"
@@ -201,12 +213,15 @@ Partial Class FrmForm15G
         Me.Label69.Name = "Label69"
         Me.Label68.AutoSize = True
         Me.Label68.Name = "Label68"
+        Me.Label68.Text = "Date"
         Me.txtDate2.Name = "txtDate2"
         Me.Label66.AutoSize = True
         Me.Label66.Name = "Label66"
+        Me.Label66.Text = "Place"
         Me.txtPlace2.Name = "txtPlace2"
         Me.Label67.AutoSize = True
         Me.Label67.Name = "Label67"
+        Me.Label67.Text = "Date on which the income has been paid/credited"
         Me.txtDateofIncomeCredited.Name = "txtDateofIncomeCredited"
         Me.lblID.AutoSize = True
         Me.lblID.Name = "lblID"
@@ -216,8 +231,10 @@ Partial Class FrmForm15G
         Me.txtLeft.Name = "txtLeft"
         Me.Label81.AutoSize = True
         Me.Label81.Name = "Label81"
+        Me.Label81.Text = "Left Margin (mm)"
         Me.Label88.AutoSize = True
         Me.Label88.Name = "Label88"
+        Me.Label88.Text = "Top Margin (mm)"
         Me.lblAssesseeNo.AutoSize = True
         Me.lblAssesseeNo.Name = "lblAssesseeNo"
         Me.lblFY.AutoSize = True
@@ -239,21 +256,39 @@ Partial Class FrmForm15G
         Me.lblAY.Name = "lblAY"
         Me.Label2.AutoSize = True
         Me.Label2.Name = "Label2"
+        Me.Label2.Text = "Name of Assessee (Declarant)"
         Me.txtNameOfAssessee.Name = "txtNameOfAssessee"
         Me.Label82.AutoSize = True
         Me.Label82.Name = "Label82"
+        Me.Label82.Text = "Details of income for which the declaration is filed"
         Me.sprIncome.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprIncome_Sheet1})
         Me.sprIncome.Size = New System.Drawing.Size(900, 220)
         Me.sprIncome.Name = "sprIncome"
+        ' The income rows as the save, load and print read them: the stored row's ID (hidden), then
+        ' the columns of item 19 of the form.
+        Me.sprIncome_Sheet1.ColumnCount = 5
+        Me.sprIncome_Sheet1.Columns.Get(0).Label = "ID"
+        Me.sprIncome_Sheet1.Columns.Get(0).Visible = False
+        Me.sprIncome_Sheet1.Columns.Get(1).Label = "Identification number of relevant investment/account"
+        Me.sprIncome_Sheet1.Columns.Get(1).Width = 300.0!
+        Me.sprIncome_Sheet1.Columns.Get(2).Label = "Nature of income"
+        Me.sprIncome_Sheet1.Columns.Get(2).Width = 180.0!
+        Me.sprIncome_Sheet1.Columns.Get(3).Label = "Section under which tax is deductible"
+        Me.sprIncome_Sheet1.Columns.Get(3).Width = 220.0!
+        Me.sprIncome_Sheet1.Columns.Get(4).Label = "Amount of income"
+        Me.sprIncome_Sheet1.Columns.Get(4).Width = 120.0!
         Me.Label24.AutoSize = True
         Me.Label24.Name = "Label24"
+        Me.Label24.Text = "Aggregate amount of income for which Form No. 15G filed"
         Me.txtForm15GAgrIncome.Name = "txtForm15GAgrIncome"
         Me.Label1.AutoSize = True
         Me.Label1.Name = "Label1"
+        Me.Label1.Text = "PART I"
         Me.Label106.AutoSize = True
         Me.Label106.Name = "Label106"
         Me.Label3.AutoSize = True
         Me.Label3.Name = "Label3"
+        Me.Label3.Text = "Fill Declarant from"
         Me.chkPrintSchedule.Text = "PrintSchedule"
         Me.chkPrintSchedule.AutoSize = True
         Me.chkPrintSchedule.Name = "chkPrintSchedule"
@@ -262,6 +297,7 @@ Partial Class FrmForm15G
         Me.chkCorporate.Name = "chkCorporate"
         Me.Label4.AutoSize = True
         Me.Label4.Name = "Label4"
+        Me.Label4.Text = "Saved Declaration"
         Me.cboSavedList.Name = "cboSavedList"
         Me.optDeducteDetails.Text = "DeducteDetails"
         Me.optDeducteDetails.AutoSize = True
@@ -276,66 +312,87 @@ Partial Class FrmForm15G
         Me.TabPage3.Name = "TabPage3"
         Me.Label5.AutoSize = True
         Me.Label5.Name = "Label5"
+        Me.Label5.Text = "PAN of the Assessee"
         Me.txtPAN.Name = "txtPAN"
         Me.Label6.AutoSize = True
         Me.Label6.Name = "Label6"
+        Me.Label6.Text = "PIN"
         Me.txtPIN.Name = "txtPIN"
         Me.Label10.AutoSize = True
         Me.Label10.Name = "Label10"
+        Me.Label10.Text = "Email"
         Me.txtEmail.Name = "txtEmail"
         Me.Label9.AutoSize = True
         Me.Label9.Name = "Label9"
+        Me.Label9.Text = "Flat/Door/Block No."
         Me.txtFlat.Name = "txtFlat"
         Me.Label8.AutoSize = True
         Me.Label8.Name = "Label8"
+        Me.Label8.Text = "Area/Locality"
         Me.txtArea.Name = "txtArea"
         Me.Label7.AutoSize = True
         Me.Label7.Name = "Label7"
+        Me.Label7.Text = "Status"
         Me.cmbStatus.Name = "cmbStatus"
         Me.Label12.AutoSize = True
         Me.Label12.Name = "Label12"
+        Me.Label12.Text = "State"
         Me.cboState.Name = "cboState"
         Me.txtPY.Name = "txtPY"
         Me.Label15.AutoSize = True
         Me.Label15.Name = "Label15"
+        Me.Label15.Text = "Previous Year (P.Y.) for which declaration is made"
         Me.Label16.AutoSize = True
         Me.Label16.Name = "Label16"
+        Me.Label16.Text = "STD Code"
         Me.txtSTD.Name = "txtSTD"
         Me.Label17.AutoSize = True
         Me.Label17.Name = "Label17"
+        Me.Label17.Text = "Mobile No."
         Me.txtMobile.Name = "txtMobile"
         Me.Label18.AutoSize = True
         Me.Label18.Name = "Label18"
+        Me.Label18.Text = "Town/City/District"
         Me.txtCity.Name = "txtCity"
         Me.Label19.AutoSize = True
         Me.Label19.Name = "Label19"
+        Me.Label19.Text = "Telephone No."
         Me.txtTelephone.Name = "txtTelephone"
         Me.Label20.AutoSize = True
         Me.Label20.Name = "Label20"
+        Me.Label20.Text = "Name of Premises"
         Me.txtPremises.Name = "txtPremises"
         Me.Label21.AutoSize = True
         Me.Label21.Name = "Label21"
+        Me.Label21.Text = "Road/Street/Lane"
         Me.txtRoad.Name = "txtRoad"
         Me.Label22.AutoSize = True
         Me.Label22.Name = "Label22"
+        Me.Label22.Text = "Residential Status"
         Me.txtResStatus.Name = "txtResStatus"
         Me.txtEstimatedIncomeForDeclaration.Name = "txtEstimatedIncomeForDeclaration"
         Me.Label30.AutoSize = True
         Me.Label30.Name = "Label30"
+        Me.Label30.Text = "Estimated income for which this declaration is made"
         Me.Label32.AutoSize = True
         Me.Label32.Name = "Label32"
         Me.GroupBox2.Name = "GroupBox2"
         Me.txtName.Name = "txtName"
         Me.Label40.AutoSize = True
         Me.Label40.Name = "Label40"
+        Me.Label40.Text = "Verification: I/We"
         Me.Label44.AutoSize = True
         Me.Label44.Name = "Label44"
+        Me.Label44.Text = "tax will be nil for the previous year ending on"
         Me.Label43.AutoSize = True
         Me.Label43.Name = "Label43"
+        Me.Label43.Text = "relevant to the assessment year"
         Me.Label42.AutoSize = True
         Me.Label42.Name = "Label42"
+        Me.Label42.Text = "income will not exceed the maximum amount not chargeable for the previous year ending on"
         Me.Label41.AutoSize = True
         Me.Label41.Name = "Label41"
+        Me.Label41.Text = "relevant to the assessment year"
         Me.Label49.AutoSize = True
         Me.Label49.Name = "Label49"
         Me.txtAssessementYear2.Name = "txtAssessementYear2"
@@ -348,25 +405,31 @@ Partial Class FrmForm15G
         Me.Label46.Name = "Label46"
         Me.Label45.AutoSize = True
         Me.Label45.Name = "Label45"
+        Me.Label45.Text = "Date"
         Me.txtAssessementyearD.Name = "txtAssessementyearD"
         Me.txtEndingYear.Name = "txtEndingYear"
         Me.txtDate.Name = "txtDate"
         Me.Label101.AutoSize = True
         Me.Label101.Name = "Label101"
+        Me.Label101.Text = "Place"
         Me.txtPlace.Name = "txtPlace"
         Me.Label23.AutoSize = True
         Me.Label23.Name = "Label23"
+        Me.Label23.Text = "Total No. of Form No. 15G filed"
         Me.txtTotalNoOfForm15G.Name = "txtTotalNoOfForm15G"
         Me.Label14.AutoSize = True
         Me.Label14.Name = "Label14"
         Me.Label13.AutoSize = True
         Me.Label13.Name = "Label13"
+        Me.Label13.Text = "Estimated total income of the P.Y. (including the income above)"
         Me.txtEstimatedTotalIncomeOfPY.Name = "txtEstimatedTotalIncomeOfPY"
         Me.Label11.AutoSize = True
         Me.Label11.Name = "Label11"
+        Me.Label11.Text = "Latest assessment year for which assessed"
         Me.txtLatestAY.Name = "txtLatestAY"
         Me.Label84.AutoSize = True
         Me.Label84.Name = "Label84"
+        Me.Label84.Text = "Whether assessed to tax"
         Me.cboAssessedToTax.Items.AddRange(New Object() {"Yes", "No"})
         Me.cboAssessedToTax.Name = "cboAssessedToTax"
         Me.Label83.AutoSize = True
@@ -389,144 +452,21 @@ Partial Class FrmForm15G
         Me.txtUINo.Name = "txtUINo"
         Me.Label25.AutoSize = True
         Me.Label25.Name = "Label25"
+        Me.Label25.Text = "Unique Identification No."
         Me.tab15G.Controls.Add(Me.TabPage1)
         Me.tab15G.Controls.Add(Me.TabPage2)
         Me.tab15G.Controls.Add(Me.TabPage3)
-        Me.pnlLayout.Controls.Add(Me.Label102)
-        Me.pnlLayout.Controls.Add(Me.Label50)
-        Me.pnlLayout.Controls.Add(Me.Label51)
-        Me.pnlLayout.Controls.Add(Me.txtNameOfPerson)
-        Me.pnlLayout.Controls.Add(Me.txtAddress)
-        Me.pnlLayout.Controls.Add(Me.Label52)
-        Me.pnlLayout.Controls.Add(Me.txtEmail2)
-        Me.pnlLayout.Controls.Add(Me.Label53)
-        Me.pnlLayout.Controls.Add(Me.txtAmountOfIncomePaid)
-        Me.pnlLayout.Controls.Add(Me.Label55)
-        Me.pnlLayout.Controls.Add(Me.txtPanOfPerson)
-        Me.pnlLayout.Controls.Add(Me.Label56)
-        Me.pnlLayout.Controls.Add(Me.txtMobile2)
-        Me.pnlLayout.Controls.Add(Me.Label60)
-        Me.pnlLayout.Controls.Add(Me.Label59)
-        Me.pnlLayout.Controls.Add(Me.txtSTD2)
-        Me.pnlLayout.Controls.Add(Me.txtTelephone2)
-        Me.pnlLayout.Controls.Add(Me.Label58)
-        Me.pnlLayout.Controls.Add(Me.txtTANOfPerson)
-        Me.pnlLayout.Controls.Add(Me.Label57)
-        Me.pnlLayout.Controls.Add(Me.txtDateOfDeclarationReceived)
-        Me.pnlLayout.Controls.Add(Me.Label62)
-        Me.pnlLayout.Controls.Add(Me.Label75)
-        Me.pnlLayout.Controls.Add(Me.Label74)
-        Me.pnlLayout.Controls.Add(Me.Label73)
-        Me.pnlLayout.Controls.Add(Me.Label72)
-        Me.pnlLayout.Controls.Add(Me.Label70)
-        Me.pnlLayout.Controls.Add(Me.Label69)
-        Me.pnlLayout.Controls.Add(Me.Label68)
-        Me.pnlLayout.Controls.Add(Me.txtDate2)
-        Me.pnlLayout.Controls.Add(Me.Label66)
-        Me.pnlLayout.Controls.Add(Me.txtPlace2)
-        Me.pnlLayout.Controls.Add(Me.Label67)
-        Me.pnlLayout.Controls.Add(Me.txtDateofIncomeCredited)
-        Me.pnlLayout.Controls.Add(Me.lblID)
-        Me.pnlLayout.Controls.Add(Me.txtTop)
-        Me.pnlLayout.Controls.Add(Me.txtLeft)
-        Me.pnlLayout.Controls.Add(Me.Label81)
-        Me.pnlLayout.Controls.Add(Me.Label88)
-        Me.pnlLayout.Controls.Add(Me.lblAssesseeNo)
-        Me.pnlLayout.Controls.Add(Me.lblFY)
-        Me.pnlLayout.Controls.Add(Me.btnNew)
-        Me.pnlLayout.Controls.Add(Me.btnClose)
-        Me.pnlLayout.Controls.Add(Me.btnDeleteForm)
-        Me.pnlLayout.Controls.Add(Me.btnPrint)
-        Me.pnlLayout.Controls.Add(Me.btnPreview)
-        Me.pnlLayout.Controls.Add(Me.btnSave)
-        Me.pnlLayout.Controls.Add(Me.cboNameOfAssessee)
-        Me.pnlLayout.Controls.Add(Me.lblAY)
-        Me.pnlLayout.Controls.Add(Me.Label2)
-        Me.pnlLayout.Controls.Add(Me.txtNameOfAssessee)
-        Me.pnlLayout.Controls.Add(Me.Label82)
-        Me.pnlLayout.Controls.Add(Me.sprIncome)
-        Me.pnlLayout.Controls.Add(Me.Label24)
-        Me.pnlLayout.Controls.Add(Me.txtForm15GAgrIncome)
-        Me.pnlLayout.Controls.Add(Me.Label1)
-        Me.pnlLayout.Controls.Add(Me.Label106)
-        Me.pnlLayout.Controls.Add(Me.Label3)
-        Me.pnlLayout.Controls.Add(Me.chkPrintSchedule)
-        Me.pnlLayout.Controls.Add(Me.chkCorporate)
-        Me.pnlLayout.Controls.Add(Me.Label4)
-        Me.pnlLayout.Controls.Add(Me.cboSavedList)
-        Me.pnlLayout.Controls.Add(Me.optDeducteDetails)
-        Me.pnlLayout.Controls.Add(Me.optAssesseeIndex)
-        Me.pnlLayout.Controls.Add(Me.tab15G)
-        Me.pnlLayout.Controls.Add(Me.Label5)
-        Me.pnlLayout.Controls.Add(Me.txtPAN)
-        Me.pnlLayout.Controls.Add(Me.Label6)
-        Me.pnlLayout.Controls.Add(Me.txtPIN)
-        Me.pnlLayout.Controls.Add(Me.Label10)
-        Me.pnlLayout.Controls.Add(Me.txtEmail)
-        Me.pnlLayout.Controls.Add(Me.Label9)
-        Me.pnlLayout.Controls.Add(Me.txtFlat)
-        Me.pnlLayout.Controls.Add(Me.Label8)
-        Me.pnlLayout.Controls.Add(Me.txtArea)
-        Me.pnlLayout.Controls.Add(Me.Label7)
-        Me.pnlLayout.Controls.Add(Me.cmbStatus)
-        Me.pnlLayout.Controls.Add(Me.Label12)
-        Me.pnlLayout.Controls.Add(Me.cboState)
-        Me.pnlLayout.Controls.Add(Me.txtPY)
-        Me.pnlLayout.Controls.Add(Me.Label15)
-        Me.pnlLayout.Controls.Add(Me.Label16)
-        Me.pnlLayout.Controls.Add(Me.txtSTD)
-        Me.pnlLayout.Controls.Add(Me.Label17)
-        Me.pnlLayout.Controls.Add(Me.txtMobile)
-        Me.pnlLayout.Controls.Add(Me.Label18)
-        Me.pnlLayout.Controls.Add(Me.txtCity)
-        Me.pnlLayout.Controls.Add(Me.Label19)
-        Me.pnlLayout.Controls.Add(Me.txtTelephone)
-        Me.pnlLayout.Controls.Add(Me.Label20)
-        Me.pnlLayout.Controls.Add(Me.txtPremises)
-        Me.pnlLayout.Controls.Add(Me.Label21)
-        Me.pnlLayout.Controls.Add(Me.txtRoad)
-        Me.pnlLayout.Controls.Add(Me.Label22)
-        Me.pnlLayout.Controls.Add(Me.txtResStatus)
-        Me.pnlLayout.Controls.Add(Me.txtEstimatedIncomeForDeclaration)
-        Me.pnlLayout.Controls.Add(Me.Label30)
-        Me.pnlLayout.Controls.Add(Me.Label32)
-        Me.pnlLayout.Controls.Add(Me.txtName)
-        Me.pnlLayout.Controls.Add(Me.Label40)
-        Me.pnlLayout.Controls.Add(Me.Label44)
-        Me.pnlLayout.Controls.Add(Me.Label43)
-        Me.pnlLayout.Controls.Add(Me.Label42)
-        Me.pnlLayout.Controls.Add(Me.Label41)
-        Me.pnlLayout.Controls.Add(Me.Label49)
-        Me.pnlLayout.Controls.Add(Me.txtAssessementYear2)
-        Me.pnlLayout.Controls.Add(Me.txtPreviousYear)
-        Me.pnlLayout.Controls.Add(Me.Label48)
-        Me.pnlLayout.Controls.Add(Me.Label47)
-        Me.pnlLayout.Controls.Add(Me.Label46)
-        Me.pnlLayout.Controls.Add(Me.Label45)
-        Me.pnlLayout.Controls.Add(Me.txtAssessementyearD)
-        Me.pnlLayout.Controls.Add(Me.txtEndingYear)
-        Me.pnlLayout.Controls.Add(Me.txtDate)
-        Me.pnlLayout.Controls.Add(Me.Label101)
-        Me.pnlLayout.Controls.Add(Me.txtPlace)
-        Me.pnlLayout.Controls.Add(Me.Label23)
-        Me.pnlLayout.Controls.Add(Me.txtTotalNoOfForm15G)
-        Me.pnlLayout.Controls.Add(Me.Label14)
-        Me.pnlLayout.Controls.Add(Me.Label13)
-        Me.pnlLayout.Controls.Add(Me.txtEstimatedTotalIncomeOfPY)
-        Me.pnlLayout.Controls.Add(Me.Label11)
-        Me.pnlLayout.Controls.Add(Me.txtLatestAY)
-        Me.pnlLayout.Controls.Add(Me.Label84)
-        Me.pnlLayout.Controls.Add(Me.cboAssessedToTax)
-        Me.pnlLayout.Controls.Add(Me.Label83)
-        Me.pnlLayout.Controls.Add(Me.CheckBox1)
-        Me.pnlLayout.Controls.Add(Me.Label33)
-        Me.pnlLayout.Controls.Add(Me.Label31)
-        Me.pnlLayout.Controls.Add(Me.Label29)
-        Me.pnlLayout.Controls.Add(Me.Label28)
-        Me.pnlLayout.Controls.Add(Me.Label27)
-        Me.pnlLayout.Controls.Add(Me.Label26)
-        Me.pnlLayout.Controls.Add(Me.txtUINo)
-        Me.pnlLayout.Controls.Add(Me.Label25)
+        ' Each caption stands before its box, in the order of the printed form: Part I (the declarant,
+        ' the income grid), the verification, Part II (the payer), each part on lines of its own; the
+        ' buttons and margins follow.
+        Dim income = Pair(Me.Label24, Me.txtForm15GAgrIncome), signed = Pair(Me.Label45, Me.txtDate)
+        Me.pnlLayout.Controls.AddRange(New System.Windows.Forms.Control() {Pair(Me.Label4, Me.cboSavedList), Pair(Me.Label3, Me.optAssesseeIndex, Me.optDeducteDetails, Me.cboNameOfAssessee), Me.chkCorporate, Me.chkPrintSchedule, Me.CheckBox1, Me.lblFY, Me.lblAY, Me.lblAssesseeNo, Me.lblID, Me.tab15G, Me.Label1})
+        Me.pnlLayout.Controls.AddRange(New System.Windows.Forms.Control() {Pair(Me.Label2, Me.txtNameOfAssessee), Pair(Me.Label5, Me.txtPAN), Pair(Me.Label7, Me.cmbStatus), Pair(Me.Label15, Me.txtPY), Pair(Me.Label22, Me.txtResStatus), Pair(Me.Label9, Me.txtFlat), Pair(Me.Label20, Me.txtPremises), Pair(Me.Label21, Me.txtRoad), Pair(Me.Label8, Me.txtArea), Pair(Me.Label18, Me.txtCity), Pair(Me.Label12, Me.cboState), Pair(Me.Label6, Me.txtPIN), Pair(Me.Label10, Me.txtEmail), Pair(Me.Label16, Me.txtSTD), Pair(Me.Label19, Me.txtTelephone), Pair(Me.Label17, Me.txtMobile), Pair(Me.Label84, Me.cboAssessedToTax), Pair(Me.Label11, Me.txtLatestAY), Pair(Me.Label30, Me.txtEstimatedIncomeForDeclaration), Pair(Me.Label13, Me.txtEstimatedTotalIncomeOfPY), Pair(Me.Label23, Me.txtTotalNoOfForm15G), income, Me.Label82, Me.sprIncome})
+        Me.pnlLayout.Controls.AddRange(New System.Windows.Forms.Control() {Pair(Me.Label40, Me.txtName), Pair(Me.Label44, Me.txtEndingYear), Pair(Me.Label43, Me.txtAssessementyearD), Pair(Me.Label42, Me.txtPreviousYear), Pair(Me.Label41, Me.txtAssessementYear2), Pair(Me.Label101, Me.txtPlace), signed, Me.Label102})
+        Me.pnlLayout.Controls.AddRange(New System.Windows.Forms.Control() {Pair(Me.Label51, Me.txtNameOfPerson), Pair(Me.Label25, Me.txtUINo), Pair(Me.Label55, Me.txtPanOfPerson), Pair(Me.Label50, Me.txtAddress), Pair(Me.Label58, Me.txtTANOfPerson), Pair(Me.Label52, Me.txtEmail2), Pair(Me.Label59, Me.txtSTD2), Pair(Me.Label60, Me.txtTelephone2), Pair(Me.Label56, Me.txtMobile2), Pair(Me.Label53, Me.txtAmountOfIncomePaid), Pair(Me.Label57, Me.txtDateOfDeclarationReceived), Pair(Me.Label67, Me.txtDateofIncomeCredited), Pair(Me.Label66, Me.txtPlace2), Pair(Me.Label68, Me.txtDate2)})
+        Me.pnlLayout.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnNew, Me.btnSave, Me.btnPreview, Me.btnPrint, Me.btnDeleteForm, Me.btnClose, Pair(Me.Label81, Me.txtLeft), Pair(Me.Label88, Me.txtTop)})
+        Me.pnlLayout.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label62, Me.Label75, Me.Label74, Me.Label73, Me.Label72, Me.Label70, Me.Label69, Me.Label106, Me.Label32, Me.Label49, Me.Label48, Me.Label47, Me.Label46, Me.Label14, Me.Label83, Me.Label33, Me.Label31, Me.Label29, Me.Label28, Me.Label27, Me.Label26})
+        For Each c In New System.Windows.Forms.Control() {Me.tab15G, Me.Label1, income, Me.Label82, Me.sprIncome, signed, Me.Label102} : Me.pnlLayout.SetFlowBreak(c, True) : Next
         Me.pnlLayout.Dock = System.Windows.Forms.DockStyle.Fill
         Me.pnlLayout.AutoScroll = True
         Me.pnlLayout.Name = "pnlLayout"
@@ -536,5 +476,11 @@ Partial Class FrmForm15G
         Me.Text = "Form 15G"
         Me.ResumeLayout(False)
     End Sub
+
+    Private Function Pair(ParamArray items() As System.Windows.Forms.Control) As System.Windows.Forms.FlowLayoutPanel
+        Dim panel As New System.Windows.Forms.FlowLayoutPanel With {.AutoSize = True}
+        panel.Controls.AddRange(items)
+        Return panel
+    End Function
 
 End Class
