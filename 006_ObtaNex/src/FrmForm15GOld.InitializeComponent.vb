@@ -1,5 +1,7 @@
-' The form came without its layout code: the plainest layout with the controls its code uses,
-' one after another in a scrolling panel (tab pages stay empty; menu items stand outside any strip).
+' The form came without its layout code: the plainest layout with the controls its code uses, in a
+' scrolling panel in the order of the printed form (Part I, the five schedules, the declaration,
+' Part II), each caption before its input; the schedule grids are headed in the order their save,
+' load and print read them, the record ID in the hidden last column. Tab pages stay empty.
 Partial Class FrmForm15GOld
 
     Friend WithEvents pnlLayout As System.Windows.Forms.FlowLayoutPanel
@@ -207,26 +209,29 @@ Partial Class FrmForm15GOld
         Me.SuspendLayout()
         Me.Label27.AutoSize = True
         Me.Label27.Name = "Label27"
+        Me.Label27.Text = "Estimated total income from the sources ticked below"
         Me.txtEstimatedTotalIncomeFromSources.Name = "txtEstimatedTotalIncomeFromSources"
         Me.Label30.AutoSize = True
         Me.Label30.Name = "Label30"
+        Me.Label30.Text = "Jurisdictional Chief Commissioner/Commissioner of Income-tax"
         Me.txtJurisdictional.Name = "txtJurisdictional"
         Me.txtETotalIncome.Name = "txtETotalIncome"
         Me.Label31.AutoSize = True
         Me.Label31.Name = "Label31"
-        Me.chkShedule5.Text = "Shedule5"
+        Me.Label31.Text = "Estimated total income of the previous year"
+        Me.chkShedule5.Text = "Schedule V: withdrawal from NSS"
         Me.chkShedule5.AutoSize = True
         Me.chkShedule5.Name = "chkShedule5"
-        Me.chkShedule2.Text = "Shedule2"
+        Me.chkShedule2.Text = "Schedule II: interest on securities"
         Me.chkShedule2.AutoSize = True
         Me.chkShedule2.Name = "chkShedule2"
-        Me.chkShedule3.Text = "Shedule3"
+        Me.chkShedule3.Text = "Schedule III: interest on sums"
         Me.chkShedule3.AutoSize = True
         Me.chkShedule3.Name = "chkShedule3"
-        Me.chkShedule4.Text = "Shedule4"
+        Me.chkShedule4.Text = "Schedule IV: income from units"
         Me.chkShedule4.AutoSize = True
         Me.chkShedule4.Name = "chkShedule4"
-        Me.chkShedule1.Text = "Shedule1"
+        Me.chkShedule1.Text = "Schedule I: dividend from shares"
         Me.chkShedule1.AutoSize = True
         Me.chkShedule1.Name = "chkShedule1"
         Me.Label32.AutoSize = True
@@ -245,12 +250,22 @@ Partial Class FrmForm15GOld
         Me.cboSchedule.Name = "cboSchedule"
         Me.Label38.AutoSize = True
         Me.Label38.Name = "Label38"
+        Me.Label38.Text = "Schedule"
         Me.frScheduleI.Name = "frScheduleI"
         Me.sprShares.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprShares_Sheet1})
         Me.sprShares.Size = New System.Drawing.Size(900, 220)
         Me.sprShares.Name = "sprShares"
+        Me.sprShares_Sheet1.ColumnCount = 6
+        Me.sprShares_Sheet1.Columns.Default.Width = 165.0!
+        Me.sprShares_Sheet1.Columns.Get(0).Label = "No. of Shares"
+        Me.sprShares_Sheet1.Columns.Get(1).Label = "Class of Shares"
+        Me.sprShares_Sheet1.Columns.Get(2).Label = "Face Value"
+        Me.sprShares_Sheet1.Columns.Get(3).Label = "Distinctive Numbers"
+        Me.sprShares_Sheet1.Columns.Get(4).Label = "Date of Acquisition"
+        Me.sprShares_Sheet1.Columns.Get(5).Visible = False
         Me.Label39.AutoSize = True
         Me.Label39.Name = "Label39"
+        Me.Label39.Text = "Schedule I total face value"
         Me.txtFaceValueTotal.Name = "txtFaceValueTotal"
         Me.cmdPrintSchedule1.Text = "PrintSchedule1"
         Me.cmdPrintSchedule1.Name = "cmdPrintSchedule1"
@@ -258,6 +273,7 @@ Partial Class FrmForm15GOld
         Me.txtName.Name = "txtName"
         Me.Label40.AutoSize = True
         Me.Label40.Name = "Label40"
+        Me.Label40.Text = "Declaration by (name)"
         Me.Label44.AutoSize = True
         Me.Label44.Name = "Label44"
         Me.Label43.AutoSize = True
@@ -272,66 +288,88 @@ Partial Class FrmForm15GOld
         Me.txtPreviousyear.Name = "txtPreviousyear"
         Me.Label48.AutoSize = True
         Me.Label48.Name = "Label48"
+        Me.Label48.Text = "relevant to assessment year"
         Me.Label47.AutoSize = True
         Me.Label47.Name = "Label47"
+        Me.Label47.Text = "Total income within limit for previous year"
         Me.Label46.AutoSize = True
         Me.Label46.Name = "Label46"
+        Me.Label46.Text = "relevant to assessment year"
         Me.Label45.AutoSize = True
         Me.Label45.Name = "Label45"
+        Me.Label45.Text = "Income nil for previous year"
         Me.txtAssessementyearD.Name = "txtAssessementyearD"
         Me.txtEndingYear.Name = "txtEndingYear"
         Me.txtDate.Name = "txtDate"
         Me.Label101.AutoSize = True
         Me.Label101.Name = "Label101"
+        Me.Label101.Text = "Place"
         Me.txtplace.Name = "txtplace"
         Me.Label102.AutoSize = True
         Me.Label102.Name = "Label102"
+        Me.Label102.Text = "Date"
         Me.Label50.AutoSize = True
         Me.Label50.Name = "Label50"
+        Me.Label50.Text = "Name of the person responsible for paying"
         Me.Label51.AutoSize = True
         Me.Label51.Name = "Label51"
+        Me.Label51.Text = "Complete Address"
         Me.txtNameOfPerson.Name = "txtNameOfPerson"
         Me.txtAddress.Name = "txtAddress"
         Me.Label52.AutoSize = True
         Me.Label52.Name = "Label52"
+        Me.Label52.Text = "Status"
         Me.cmbStatus2.Name = "cmbStatus2"
         Me.Label54.AutoSize = True
         Me.Label54.Name = "Label54"
+        Me.Label54.Text = "Email"
         Me.txtEmail2.Name = "txtEmail2"
         Me.Label53.AutoSize = True
         Me.Label53.Name = "Label53"
+        Me.Label53.Text = "Amount of income paid"
         Me.txtAmountOfIncome.Name = "txtAmountOfIncome"
         Me.Label55.AutoSize = True
         Me.Label55.Name = "Label55"
+        Me.Label55.Text = "PAN of the person"
         Me.txtPanOfPerson.Name = "txtPanOfPerson"
         Me.Label56.AutoSize = True
         Me.Label56.Name = "Label56"
+        Me.Label56.Text = "Mobile No."
         Me.txtmobile2.Name = "txtmobile2"
         Me.Label60.AutoSize = True
         Me.Label60.Name = "Label60"
+        Me.Label60.Text = "Telephone No."
         Me.Label59.AutoSize = True
         Me.Label59.Name = "Label59"
+        Me.Label59.Text = "STD Code"
         Me.txtSTD2.Name = "txtSTD2"
         Me.txtTelephone2.Name = "txtTelephone2"
         Me.Label58.AutoSize = True
         Me.Label58.Name = "Label58"
+        Me.Label58.Text = "TAN of the person"
         Me.txtTANOfPerson.Name = "txtTANOfPerson"
         Me.Label57.AutoSize = True
         Me.Label57.Name = "Label57"
+        Me.Label57.Text = "Period for which dividend declared or income paid/credited"
         Me.txtperiod.Name = "txtperiod"
         Me.Label61.AutoSize = True
         Me.Label61.Name = "Label61"
+        Me.Label61.Text = "Date on which declaration is furnished"
         Me.txtDateofdeclaration.Name = "txtDateofdeclaration"
         Me.txtcom2.Name = "txtcom2"
         Me.txtaccountnumber.Name = "txtaccountnumber"
         Me.Label65.AutoSize = True
         Me.Label65.Name = "Label65"
+        Me.Label65.Text = "Forwarded to Chief Commissioner/Commissioner"
         Me.Label64.AutoSize = True
         Me.Label64.Name = "Label64"
+        Me.Label64.Text = "NSS account number of withdrawal"
         Me.Label63.AutoSize = True
         Me.Label63.Name = "Label63"
+        Me.Label63.Text = "Date of dividend or NSS withdrawal"
         Me.Label62.AutoSize = True
         Me.Label62.Name = "Label62"
+        Me.Label62.Text = "Date on which income paid/credited"
         Me.Label75.AutoSize = True
         Me.Label75.Name = "Label75"
         Me.Label74.AutoSize = True
@@ -349,9 +387,11 @@ Partial Class FrmForm15GOld
         Me.txtDate2.Name = "txtDate2"
         Me.Label66.AutoSize = True
         Me.Label66.Name = "Label66"
+        Me.Label66.Text = "Place"
         Me.txtplace2.Name = "txtplace2"
         Me.Label67.AutoSize = True
         Me.Label67.Name = "Label67"
+        Me.Label67.Text = "Date"
         Me.Label76.AutoSize = True
         Me.Label76.Name = "Label76"
         Me.txtdateofdeclaration2.Name = "txtdateofdeclaration2"
@@ -362,9 +402,18 @@ Partial Class FrmForm15GOld
         Me.cmdPrintSchedule3.Name = "cmdPrintSchedule3"
         Me.Label71.AutoSize = True
         Me.Label71.Name = "Label71"
+        Me.Label71.Text = "Schedule III total amount"
         Me.sprSums.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprSums_Sheet1})
         Me.sprSums.Size = New System.Drawing.Size(900, 220)
         Me.sprSums.Name = "sprSums"
+        Me.sprSums_Sheet1.ColumnCount = 6
+        Me.sprSums_Sheet1.Columns.Default.Width = 165.0!
+        Me.sprSums_Sheet1.Columns.Get(0).Label = "Name & Address of Person"
+        Me.sprSums_Sheet1.Columns.Get(1).Label = "Amount of Sums"
+        Me.sprSums_Sheet1.Columns.Get(2).Label = "Date Given on Interest"
+        Me.sprSums_Sheet1.Columns.Get(3).Label = "Period"
+        Me.sprSums_Sheet1.Columns.Get(4).Label = "Rate of Interest"
+        Me.sprSums_Sheet1.Columns.Get(5).Visible = False
         Me.Label77.AutoSize = True
         Me.Label77.Name = "Label77"
         Me.frScheduleIV.Name = "frScheduleIV"
@@ -373,24 +422,49 @@ Partial Class FrmForm15GOld
         Me.cmdPrintSchedule4.Name = "cmdPrintSchedule4"
         Me.Label78.AutoSize = True
         Me.Label78.Name = "Label78"
+        Me.Label78.Text = "Schedule IV total income"
         Me.sprUnits.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprUnits_Sheet1})
         Me.sprUnits.Size = New System.Drawing.Size(900, 220)
         Me.sprUnits.Name = "sprUnits"
+        Me.sprUnits_Sheet1.ColumnCount = 6
+        Me.sprUnits_Sheet1.Columns.Default.Width = 165.0!
+        Me.sprUnits_Sheet1.Columns.Get(0).Label = "Name & Address of Fund"
+        Me.sprUnits_Sheet1.Columns.Get(1).Label = "No. of Units"
+        Me.sprUnits_Sheet1.Columns.Get(2).Label = "Class of Units"
+        Me.sprUnits_Sheet1.Columns.Get(3).Label = "Distinctive Numbers"
+        Me.sprUnits_Sheet1.Columns.Get(4).Label = "Income from Units"
+        Me.sprUnits_Sheet1.Columns.Get(5).Visible = False
         Me.frScheduleII.Name = "frScheduleII"
         Me.txtSecuritiesAmtTotal.Name = "txtSecuritiesAmtTotal"
         Me.cmdPrintSchedule2.Text = "PrintSchedule2"
         Me.cmdPrintSchedule2.Name = "cmdPrintSchedule2"
         Me.Label79.AutoSize = True
         Me.Label79.Name = "Label79"
+        Me.Label79.Text = "Schedule II total amount"
         Me.sprSecurities.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprSecurities_Sheet1})
         Me.sprSecurities.Size = New System.Drawing.Size(900, 220)
         Me.sprSecurities.Name = "sprSecurities"
+        Me.sprSecurities_Sheet1.ColumnCount = 6
+        Me.sprSecurities_Sheet1.Columns.Default.Width = 165.0!
+        Me.sprSecurities_Sheet1.Columns.Get(0).Label = "Description of Securities"
+        Me.sprSecurities_Sheet1.Columns.Get(1).Label = "No. of Securities"
+        Me.sprSecurities_Sheet1.Columns.Get(2).Label = "Date of Securities"
+        Me.sprSecurities_Sheet1.Columns.Get(3).Label = "Amount of Securities"
+        Me.sprSecurities_Sheet1.Columns.Get(4).Label = "Date of Acquisition"
+        Me.sprSecurities_Sheet1.Columns.Get(5).Visible = False
         Me.frScheduleV.Name = "frScheduleV"
         Me.Label80.AutoSize = True
         Me.Label80.Name = "Label80"
+        Me.Label80.Text = "Schedule V total withdrawal"
         Me.SprAccount.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.SprAccount_Sheet1})
         Me.SprAccount.Size = New System.Drawing.Size(900, 220)
         Me.SprAccount.Name = "SprAccount"
+        Me.SprAccount_Sheet1.ColumnCount = 4
+        Me.SprAccount_Sheet1.Columns.Default.Width = 270.0!
+        Me.SprAccount_Sheet1.Columns.Get(0).Label = "Post Office and NSS Account No."
+        Me.SprAccount_Sheet1.Columns.Get(1).Label = "Date Account Opened"
+        Me.SprAccount_Sheet1.Columns.Get(2).Label = "Amount of Withdrawal"
+        Me.SprAccount_Sheet1.Columns.Get(3).Visible = False
         Me.txtAccountsAmtTotal.Name = "txtAccountsAmtTotal"
         Me.cmdPrintSchedule5.Text = "PrintSchedule5"
         Me.cmdPrintSchedule5.Name = "cmdPrintSchedule5"
@@ -402,18 +476,23 @@ Partial Class FrmForm15GOld
         Me.txtLeft.Name = "txtLeft"
         Me.Label81.AutoSize = True
         Me.Label81.Name = "Label81"
+        Me.Label81.Text = "Top Margin (mm)"
         Me.Label88.AutoSize = True
         Me.Label88.Name = "Label88"
+        Me.Label88.Text = "Left Margin (mm)"
         Me.lblAssesseeNo.AutoSize = True
         Me.lblAssesseeNo.Name = "lblAssesseeNo"
         Me.lblFY.AutoSize = True
         Me.lblFY.Name = "lblFY"
         Me.Label1.AutoSize = True
         Me.Label1.Name = "Label1"
+        Me.Label1.Text = "Assessment Year"
         Me.Label106.AutoSize = True
         Me.Label106.Name = "Label106"
+        Me.Label106.Text = "Financial Year"
         Me.Label3.AutoSize = True
         Me.Label3.Name = "Label3"
+        Me.Label3.Text = "Fill Declarant From"
         Me.chkPrintSchedule.Text = "PrintSchedule"
         Me.chkPrintSchedule.AutoSize = True
         Me.chkPrintSchedule.Name = "chkPrintSchedule"
@@ -422,11 +501,12 @@ Partial Class FrmForm15GOld
         Me.chkCorporate.Name = "chkCorporate"
         Me.Label4.AutoSize = True
         Me.Label4.Name = "Label4"
+        Me.Label4.Text = "Saved Declarations"
         Me.cboSavedList.Name = "cboSavedList"
-        Me.optDeducteDetails.Text = "DeducteDetails"
+        Me.optDeducteDetails.Text = "Deductee List"
         Me.optDeducteDetails.AutoSize = True
         Me.optDeducteDetails.Name = "optDeducteDetails"
-        Me.optAssesseeIndex.Text = "AssesseeIndex"
+        Me.optAssesseeIndex.Text = "Client List"
         Me.optAssesseeIndex.AutoSize = True
         Me.optAssesseeIndex.Name = "optAssesseeIndex"
         Me.tab15G.Size = New System.Drawing.Size(900, 40)
@@ -436,68 +516,88 @@ Partial Class FrmForm15GOld
         Me.TabPage3.Name = "TabPage3"
         Me.Label5.AutoSize = True
         Me.Label5.Name = "Label5"
+        Me.Label5.Text = "PAN of the Assessee"
         Me.txtPAN.Name = "txtPAN"
         Me.Label6.AutoSize = True
         Me.Label6.Name = "Label6"
+        Me.Label6.Text = "PIN"
         Me.txtPIN.Name = "txtPIN"
         Me.Label10.AutoSize = True
         Me.Label10.Name = "Label10"
+        Me.Label10.Text = "Email"
         Me.txtEmail.Name = "txtEmail"
         Me.Label9.AutoSize = True
         Me.Label9.Name = "Label9"
+        Me.Label9.Text = "Flat/Door/Block No."
         Me.txtFlat.Name = "txtFlat"
         Me.Label8.AutoSize = True
         Me.Label8.Name = "Label8"
+        Me.Label8.Text = "Area/Locality"
         Me.txtArea.Name = "txtArea"
         Me.Label7.AutoSize = True
         Me.Label7.Name = "Label7"
+        Me.Label7.Text = "Status"
         Me.cmbStatus.Name = "cmbStatus"
         Me.txtPresentWard.Name = "txtPresentWard"
         Me.Label11.AutoSize = True
         Me.Label11.Name = "Label11"
+        Me.Label11.Text = "Present Ward/Circle"
         Me.Label12.AutoSize = True
         Me.Label12.Name = "Label12"
+        Me.Label12.Text = "Name of Business/Occupation"
         Me.txtNameOfBusiness.Name = "txtNameOfBusiness"
         Me.Label13.AutoSize = True
         Me.Label13.Name = "Label13"
+        Me.Label13.Text = "Assessed in which Ward/Circle"
         Me.txtWard.Name = "txtWard"
         Me.Label14.AutoSize = True
         Me.Label14.Name = "Label14"
+        Me.Label14.Text = "State"
         Me.cmbState.Name = "cmbState"
         Me.txtLastAssessement.Name = "txtLastAssessement"
         Me.Label15.AutoSize = True
         Me.Label15.Name = "Label15"
+        Me.Label15.Text = "Last Assessment Year in which assessed"
         Me.Label16.AutoSize = True
         Me.Label16.Name = "Label16"
+        Me.Label16.Text = "STD Code"
         Me.txtSTD.Name = "txtSTD"
         Me.Label17.AutoSize = True
         Me.Label17.Name = "Label17"
+        Me.Label17.Text = "Mobile No."
         Me.txtMobile.Name = "txtMobile"
         Me.Label18.AutoSize = True
         Me.Label18.Name = "Label18"
+        Me.Label18.Text = "Town/City/District"
         Me.txtCity.Name = "txtCity"
         Me.Label19.AutoSize = True
         Me.Label19.Name = "Label19"
+        Me.Label19.Text = "Telephone No."
         Me.txtTelephone.Name = "txtTelephone"
         Me.Label20.AutoSize = True
         Me.Label20.Name = "Label20"
+        Me.Label20.Text = "Name of Premises"
         Me.txtPremises.Name = "txtPremises"
         Me.Label21.AutoSize = True
         Me.Label21.Name = "Label21"
+        Me.Label21.Text = "Road/Street/Lane"
         Me.txtRoad.Name = "txtRoad"
         Me.Label22.AutoSize = True
         Me.Label22.Name = "Label22"
+        Me.Label22.Text = "Residential Status"
         Me.txtresi.Name = "txtresi"
         Me.Label23.AutoSize = True
         Me.Label23.Name = "Label23"
         Me.Label29.AutoSize = True
         Me.Label29.Name = "Label29"
+        Me.Label29.Text = "Present AO Code (if not same as above)"
         Me.txtPAONo.Name = "txtPAONo"
         Me.txtPRangeCode.Name = "txtPRangeCode"
         Me.txtPAOType.Name = "txtPAOType"
         Me.txtPAOCode.Name = "txtPAOCode"
         Me.Label28.AutoSize = True
         Me.Label28.Name = "Label28"
+        Me.Label28.Text = "AO Code (Area Code, AO Type, Range Code, AO No.)"
         Me.txtAONo.Name = "txtAONo"
         Me.txtRangeCode.Name = "txtRangeCode"
         Me.txtAOType.Name = "txtAOType"
@@ -525,193 +625,21 @@ Partial Class FrmForm15GOld
         Me.lblAY.Name = "lblAY"
         Me.Label2.AutoSize = True
         Me.Label2.Name = "Label2"
+        Me.Label2.Text = "Name of Assessee (Declarant)"
         Me.txtNameOfAssessee.Name = "txtNameOfAssessee"
         Me.Label82.AutoSize = True
         Me.Label82.Name = "Label82"
         Me.tab15G.Controls.Add(Me.TabPage1)
         Me.tab15G.Controls.Add(Me.TabPage2)
         Me.tab15G.Controls.Add(Me.TabPage3)
-        Me.pnlLayout.Controls.Add(Me.Label27)
-        Me.pnlLayout.Controls.Add(Me.txtEstimatedTotalIncomeFromSources)
-        Me.pnlLayout.Controls.Add(Me.Label30)
-        Me.pnlLayout.Controls.Add(Me.txtJurisdictional)
-        Me.pnlLayout.Controls.Add(Me.txtETotalIncome)
-        Me.pnlLayout.Controls.Add(Me.Label31)
-        Me.pnlLayout.Controls.Add(Me.chkShedule5)
-        Me.pnlLayout.Controls.Add(Me.chkShedule2)
-        Me.pnlLayout.Controls.Add(Me.chkShedule3)
-        Me.pnlLayout.Controls.Add(Me.chkShedule4)
-        Me.pnlLayout.Controls.Add(Me.chkShedule1)
-        Me.pnlLayout.Controls.Add(Me.Label32)
-        Me.pnlLayout.Controls.Add(Me.Label37)
-        Me.pnlLayout.Controls.Add(Me.Label36)
-        Me.pnlLayout.Controls.Add(Me.Label35)
-        Me.pnlLayout.Controls.Add(Me.Label34)
-        Me.pnlLayout.Controls.Add(Me.Label33)
-        Me.pnlLayout.Controls.Add(Me.cboSchedule)
-        Me.pnlLayout.Controls.Add(Me.Label38)
-        Me.pnlLayout.Controls.Add(Me.sprShares)
-        Me.pnlLayout.Controls.Add(Me.Label39)
-        Me.pnlLayout.Controls.Add(Me.txtFaceValueTotal)
-        Me.pnlLayout.Controls.Add(Me.cmdPrintSchedule1)
-        Me.pnlLayout.Controls.Add(Me.txtName)
-        Me.pnlLayout.Controls.Add(Me.Label40)
-        Me.pnlLayout.Controls.Add(Me.Label44)
-        Me.pnlLayout.Controls.Add(Me.Label43)
-        Me.pnlLayout.Controls.Add(Me.Label42)
-        Me.pnlLayout.Controls.Add(Me.Label41)
-        Me.pnlLayout.Controls.Add(Me.Label49)
-        Me.pnlLayout.Controls.Add(Me.txtAssessementYear2)
-        Me.pnlLayout.Controls.Add(Me.txtPreviousyear)
-        Me.pnlLayout.Controls.Add(Me.Label48)
-        Me.pnlLayout.Controls.Add(Me.Label47)
-        Me.pnlLayout.Controls.Add(Me.Label46)
-        Me.pnlLayout.Controls.Add(Me.Label45)
-        Me.pnlLayout.Controls.Add(Me.txtAssessementyearD)
-        Me.pnlLayout.Controls.Add(Me.txtEndingYear)
-        Me.pnlLayout.Controls.Add(Me.txtDate)
-        Me.pnlLayout.Controls.Add(Me.Label101)
-        Me.pnlLayout.Controls.Add(Me.txtplace)
-        Me.pnlLayout.Controls.Add(Me.Label102)
-        Me.pnlLayout.Controls.Add(Me.Label50)
-        Me.pnlLayout.Controls.Add(Me.Label51)
-        Me.pnlLayout.Controls.Add(Me.txtNameOfPerson)
-        Me.pnlLayout.Controls.Add(Me.txtAddress)
-        Me.pnlLayout.Controls.Add(Me.Label52)
-        Me.pnlLayout.Controls.Add(Me.cmbStatus2)
-        Me.pnlLayout.Controls.Add(Me.Label54)
-        Me.pnlLayout.Controls.Add(Me.txtEmail2)
-        Me.pnlLayout.Controls.Add(Me.Label53)
-        Me.pnlLayout.Controls.Add(Me.txtAmountOfIncome)
-        Me.pnlLayout.Controls.Add(Me.Label55)
-        Me.pnlLayout.Controls.Add(Me.txtPanOfPerson)
-        Me.pnlLayout.Controls.Add(Me.Label56)
-        Me.pnlLayout.Controls.Add(Me.txtmobile2)
-        Me.pnlLayout.Controls.Add(Me.Label60)
-        Me.pnlLayout.Controls.Add(Me.Label59)
-        Me.pnlLayout.Controls.Add(Me.txtSTD2)
-        Me.pnlLayout.Controls.Add(Me.txtTelephone2)
-        Me.pnlLayout.Controls.Add(Me.Label58)
-        Me.pnlLayout.Controls.Add(Me.txtTANOfPerson)
-        Me.pnlLayout.Controls.Add(Me.Label57)
-        Me.pnlLayout.Controls.Add(Me.txtperiod)
-        Me.pnlLayout.Controls.Add(Me.Label61)
-        Me.pnlLayout.Controls.Add(Me.txtDateofdeclaration)
-        Me.pnlLayout.Controls.Add(Me.txtcom2)
-        Me.pnlLayout.Controls.Add(Me.txtaccountnumber)
-        Me.pnlLayout.Controls.Add(Me.Label65)
-        Me.pnlLayout.Controls.Add(Me.Label64)
-        Me.pnlLayout.Controls.Add(Me.Label63)
-        Me.pnlLayout.Controls.Add(Me.Label62)
-        Me.pnlLayout.Controls.Add(Me.Label75)
-        Me.pnlLayout.Controls.Add(Me.Label74)
-        Me.pnlLayout.Controls.Add(Me.Label73)
-        Me.pnlLayout.Controls.Add(Me.Label72)
-        Me.pnlLayout.Controls.Add(Me.Label70)
-        Me.pnlLayout.Controls.Add(Me.Label69)
-        Me.pnlLayout.Controls.Add(Me.Label68)
-        Me.pnlLayout.Controls.Add(Me.txtDate2)
-        Me.pnlLayout.Controls.Add(Me.Label66)
-        Me.pnlLayout.Controls.Add(Me.txtplace2)
-        Me.pnlLayout.Controls.Add(Me.Label67)
-        Me.pnlLayout.Controls.Add(Me.Label76)
-        Me.pnlLayout.Controls.Add(Me.txtdateofdeclaration2)
-        Me.pnlLayout.Controls.Add(Me.txtDateofIncomecredited)
-        Me.pnlLayout.Controls.Add(Me.txtSumsAmtTotal)
-        Me.pnlLayout.Controls.Add(Me.cmdPrintSchedule3)
-        Me.pnlLayout.Controls.Add(Me.Label71)
-        Me.pnlLayout.Controls.Add(Me.sprSums)
-        Me.pnlLayout.Controls.Add(Me.Label77)
-        Me.pnlLayout.Controls.Add(Me.txtUnitsIncomeTotal)
-        Me.pnlLayout.Controls.Add(Me.cmdPrintSchedule4)
-        Me.pnlLayout.Controls.Add(Me.Label78)
-        Me.pnlLayout.Controls.Add(Me.sprUnits)
-        Me.pnlLayout.Controls.Add(Me.txtSecuritiesAmtTotal)
-        Me.pnlLayout.Controls.Add(Me.cmdPrintSchedule2)
-        Me.pnlLayout.Controls.Add(Me.Label79)
-        Me.pnlLayout.Controls.Add(Me.sprSecurities)
-        Me.pnlLayout.Controls.Add(Me.Label80)
-        Me.pnlLayout.Controls.Add(Me.SprAccount)
-        Me.pnlLayout.Controls.Add(Me.txtAccountsAmtTotal)
-        Me.pnlLayout.Controls.Add(Me.cmdPrintSchedule5)
-        Me.pnlLayout.Controls.Add(Me.lblID)
-        Me.pnlLayout.Controls.Add(Me.txtTop)
-        Me.pnlLayout.Controls.Add(Me.txtLeft)
-        Me.pnlLayout.Controls.Add(Me.Label81)
-        Me.pnlLayout.Controls.Add(Me.Label88)
-        Me.pnlLayout.Controls.Add(Me.lblAssesseeNo)
-        Me.pnlLayout.Controls.Add(Me.lblFY)
-        Me.pnlLayout.Controls.Add(Me.Label1)
-        Me.pnlLayout.Controls.Add(Me.Label106)
-        Me.pnlLayout.Controls.Add(Me.Label3)
-        Me.pnlLayout.Controls.Add(Me.chkPrintSchedule)
-        Me.pnlLayout.Controls.Add(Me.chkCorporate)
-        Me.pnlLayout.Controls.Add(Me.Label4)
-        Me.pnlLayout.Controls.Add(Me.cboSavedList)
-        Me.pnlLayout.Controls.Add(Me.optDeducteDetails)
-        Me.pnlLayout.Controls.Add(Me.optAssesseeIndex)
-        Me.pnlLayout.Controls.Add(Me.tab15G)
-        Me.pnlLayout.Controls.Add(Me.Label5)
-        Me.pnlLayout.Controls.Add(Me.txtPAN)
-        Me.pnlLayout.Controls.Add(Me.Label6)
-        Me.pnlLayout.Controls.Add(Me.txtPIN)
-        Me.pnlLayout.Controls.Add(Me.Label10)
-        Me.pnlLayout.Controls.Add(Me.txtEmail)
-        Me.pnlLayout.Controls.Add(Me.Label9)
-        Me.pnlLayout.Controls.Add(Me.txtFlat)
-        Me.pnlLayout.Controls.Add(Me.Label8)
-        Me.pnlLayout.Controls.Add(Me.txtArea)
-        Me.pnlLayout.Controls.Add(Me.Label7)
-        Me.pnlLayout.Controls.Add(Me.cmbStatus)
-        Me.pnlLayout.Controls.Add(Me.txtPresentWard)
-        Me.pnlLayout.Controls.Add(Me.Label11)
-        Me.pnlLayout.Controls.Add(Me.Label12)
-        Me.pnlLayout.Controls.Add(Me.txtNameOfBusiness)
-        Me.pnlLayout.Controls.Add(Me.Label13)
-        Me.pnlLayout.Controls.Add(Me.txtWard)
-        Me.pnlLayout.Controls.Add(Me.Label14)
-        Me.pnlLayout.Controls.Add(Me.cmbState)
-        Me.pnlLayout.Controls.Add(Me.txtLastAssessement)
-        Me.pnlLayout.Controls.Add(Me.Label15)
-        Me.pnlLayout.Controls.Add(Me.Label16)
-        Me.pnlLayout.Controls.Add(Me.txtSTD)
-        Me.pnlLayout.Controls.Add(Me.Label17)
-        Me.pnlLayout.Controls.Add(Me.txtMobile)
-        Me.pnlLayout.Controls.Add(Me.Label18)
-        Me.pnlLayout.Controls.Add(Me.txtCity)
-        Me.pnlLayout.Controls.Add(Me.Label19)
-        Me.pnlLayout.Controls.Add(Me.txtTelephone)
-        Me.pnlLayout.Controls.Add(Me.Label20)
-        Me.pnlLayout.Controls.Add(Me.txtPremises)
-        Me.pnlLayout.Controls.Add(Me.Label21)
-        Me.pnlLayout.Controls.Add(Me.txtRoad)
-        Me.pnlLayout.Controls.Add(Me.Label22)
-        Me.pnlLayout.Controls.Add(Me.txtresi)
-        Me.pnlLayout.Controls.Add(Me.Label23)
-        Me.pnlLayout.Controls.Add(Me.Label29)
-        Me.pnlLayout.Controls.Add(Me.txtPAONo)
-        Me.pnlLayout.Controls.Add(Me.txtPRangeCode)
-        Me.pnlLayout.Controls.Add(Me.txtPAOType)
-        Me.pnlLayout.Controls.Add(Me.txtPAOCode)
-        Me.pnlLayout.Controls.Add(Me.Label28)
-        Me.pnlLayout.Controls.Add(Me.txtAONo)
-        Me.pnlLayout.Controls.Add(Me.txtRangeCode)
-        Me.pnlLayout.Controls.Add(Me.txtAOType)
-        Me.pnlLayout.Controls.Add(Me.txtAOCode)
-        Me.pnlLayout.Controls.Add(Me.Label24)
-        Me.pnlLayout.Controls.Add(Me.Label25)
-        Me.pnlLayout.Controls.Add(Me.Label26)
-        Me.pnlLayout.Controls.Add(Me.btnNew)
-        Me.pnlLayout.Controls.Add(Me.btnClose)
-        Me.pnlLayout.Controls.Add(Me.btnDeleteForm)
-        Me.pnlLayout.Controls.Add(Me.btnPrint)
-        Me.pnlLayout.Controls.Add(Me.btnPreview)
-        Me.pnlLayout.Controls.Add(Me.btnSave)
-        Me.pnlLayout.Controls.Add(Me.cboNameOfAssessee)
-        Me.pnlLayout.Controls.Add(Me.lblAY)
-        Me.pnlLayout.Controls.Add(Me.Label2)
-        Me.pnlLayout.Controls.Add(Me.txtNameOfAssessee)
-        Me.pnlLayout.Controls.Add(Me.Label82)
+        Me.pnlLayout.Controls.AddRange(New System.Windows.Forms.Control() {Pair(Me.Label4, Me.cboSavedList), Pair(Me.Label3, Me.optAssesseeIndex, Me.optDeducteDetails, Me.cboNameOfAssessee), Me.chkCorporate, Pair(Me.Label1, Me.lblAY), Pair(Me.Label106, Me.lblFY), Me.lblAssesseeNo, Me.lblID, Me.tab15G,
+            Pair(Me.Label2, Me.txtNameOfAssessee), Pair(Me.Label5, Me.txtPAN), Pair(Me.Label9, Me.txtFlat), Pair(Me.Label20, Me.txtPremises), Pair(Me.Label21, Me.txtRoad), Pair(Me.Label8, Me.txtArea), Pair(Me.Label18, Me.txtCity), Pair(Me.Label14, Me.cmbState), Pair(Me.Label6, Me.txtPIN), Pair(Me.Label10, Me.txtEmail), Pair(Me.Label16, Me.txtSTD), Pair(Me.Label19, Me.txtTelephone), Pair(Me.Label17, Me.txtMobile), Pair(Me.Label7, Me.cmbStatus), Pair(Me.Label22, Me.txtresi), Pair(Me.Label12, Me.txtNameOfBusiness), Pair(Me.Label13, Me.txtWard), Pair(Me.Label15, Me.txtLastAssessement),
+            Pair(Me.Label28, Me.txtAOCode, Me.txtAOType, Me.txtRangeCode, Me.txtAONo), Pair(Me.Label11, Me.txtPresentWard), Pair(Me.Label29, Me.txtPAOCode, Me.txtPAOType, Me.txtPRangeCode, Me.txtPAONo), Pair(Me.Label30, Me.txtJurisdictional), Pair(Me.Label27, Me.txtEstimatedTotalIncomeFromSources), Me.chkShedule1, Me.chkShedule2, Me.chkShedule3, Me.chkShedule4, Me.chkShedule5, Pair(Me.Label31, Me.txtETotalIncome),
+            Pair(Me.Label38, Me.cboSchedule), Me.sprShares, Pair(Me.Label39, Me.txtFaceValueTotal), Me.cmdPrintSchedule1, Me.sprSecurities, Pair(Me.Label79, Me.txtSecuritiesAmtTotal), Me.cmdPrintSchedule2, Me.sprSums, Pair(Me.Label71, Me.txtSumsAmtTotal), Me.cmdPrintSchedule3, Me.sprUnits, Pair(Me.Label78, Me.txtUnitsIncomeTotal), Me.cmdPrintSchedule4, Me.SprAccount, Pair(Me.Label80, Me.txtAccountsAmtTotal), Me.cmdPrintSchedule5, Me.chkPrintSchedule,
+            Pair(Me.Label40, Me.txtName), Pair(Me.Label45, Me.txtEndingYear), Pair(Me.Label46, Me.txtAssessementyearD), Pair(Me.Label47, Me.txtPreviousyear), Pair(Me.Label48, Me.txtAssessementYear2), Pair(Me.Label101, Me.txtplace), Pair(Me.Label102, Me.txtDate),
+            Pair(Me.Label50, Me.txtNameOfPerson), Pair(Me.Label55, Me.txtPanOfPerson), Pair(Me.Label51, Me.txtAddress), Pair(Me.Label58, Me.txtTANOfPerson), Pair(Me.Label54, Me.txtEmail2), Pair(Me.Label59, Me.txtSTD2), Pair(Me.Label60, Me.txtTelephone2), Pair(Me.Label56, Me.txtmobile2), Pair(Me.Label52, Me.cmbStatus2), Pair(Me.Label61, Me.txtDateofdeclaration), Pair(Me.Label57, Me.txtperiod), Pair(Me.Label53, Me.txtAmountOfIncome),
+            Pair(Me.Label62, Me.txtDateofIncomecredited), Pair(Me.Label63, Me.txtdateofdeclaration2), Pair(Me.Label64, Me.txtaccountnumber), Pair(Me.Label65, Me.txtcom2), Pair(Me.Label66, Me.txtplace2), Pair(Me.Label67, Me.txtDate2), Pair(Me.Label88, Me.txtLeft), Pair(Me.Label81, Me.txtTop), Me.btnNew, Me.btnSave, Me.btnPreview, Me.btnPrint, Me.btnDeleteForm, Me.btnClose,
+            Me.Label32, Me.Label37, Me.Label36, Me.Label35, Me.Label34, Me.Label33, Me.Label44, Me.Label43, Me.Label42, Me.Label41, Me.Label49, Me.Label75, Me.Label74, Me.Label73, Me.Label72, Me.Label70, Me.Label69, Me.Label68, Me.Label76, Me.Label77, Me.Label23, Me.Label24, Me.Label25, Me.Label26, Me.Label82})
         Me.pnlLayout.Dock = System.Windows.Forms.DockStyle.Fill
         Me.pnlLayout.AutoScroll = True
         Me.pnlLayout.Name = "pnlLayout"
@@ -722,4 +650,9 @@ Partial Class FrmForm15GOld
         Me.ResumeLayout(False)
     End Sub
 
+    Private Function Pair(ParamArray items() As System.Windows.Forms.Control) As System.Windows.Forms.FlowLayoutPanel
+        Dim panel As New System.Windows.Forms.FlowLayoutPanel With {.AutoSize = True}
+        panel.Controls.AddRange(items)
+        Return panel
+    End Function
 End Class
