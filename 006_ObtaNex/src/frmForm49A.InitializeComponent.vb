@@ -1,5 +1,6 @@
-' The form came without its layout code: the plainest layout with the controls its code uses,
-' one after another in a scrolling panel (tab pages stay empty; menu items stand outside any strip).
+' The form came without its layout code: the plainest layout with the controls its code uses, in a
+' scrolling panel, a row per item of the printed Form 49A and of its annexures A, B and C, each
+' caption before its box (the group boxes and panels stay out of the layout).
 Partial Class frmForm49A
 
     Friend WithEvents pnlLayout As System.Windows.Forms.FlowLayoutPanel
@@ -336,95 +337,118 @@ Partial Class frmForm49A
         Me.txtResFlat.Name = "txtResFlat"
         Me.Label37.AutoSize = True
         Me.Label37.Name = "Label37"
+        Me.Label37.Text = "Name of Premises / Building / Village"
         Me.Label38.AutoSize = True
         Me.Label38.Name = "Label38"
+        Me.Label38.Text = "Road / Street / Lane / Post Office"
         Me.Label39.AutoSize = True
         Me.Label39.Name = "Label39"
+        Me.Label39.Text = "Area / Locality / Taluka / Sub-Division"
         Me.Label36.AutoSize = True
         Me.Label36.Name = "Label36"
+        Me.Label36.Text = "Flat / Room / Door / Block No."
         Me.Label35.AutoSize = True
         Me.Label35.Name = "Label35"
+        Me.Label35.Text = "7. Residence Address:"
         Me.txtResDist.Name = "txtResDist"
         Me.txtResPremises.Name = "txtResPremises"
         Me.Label43.AutoSize = True
         Me.Label43.Name = "Label43"
         Me.Label40.AutoSize = True
         Me.Label40.Name = "Label40"
+        Me.Label40.Text = "Town / City / District"
         Me.Label41.AutoSize = True
         Me.Label41.Name = "Label41"
+        Me.Label41.Text = "State / Union Territory"
         Me.Label42.AutoSize = True
         Me.Label42.Name = "Label42"
+        Me.Label42.Text = "PIN Code"
         Me.txtResPIN.Name = "txtResPIN"
         Me.txtResState.Name = "txtResState"
         Me.txtResTaluka.Name = "txtResTaluka"
         Me.Label44.AutoSize = True
         Me.Label44.Name = "Label44"
+        Me.Label44.Text = "Office Address:"
         Me.txtOffPIN.Name = "txtOffPIN"
         Me.txtOffState.Name = "txtOffState"
         Me.txtOffTaluka.Name = "txtOffTaluka"
         Me.txtOffPremises.Name = "txtOffPremises"
         Me.Label46.AutoSize = True
         Me.Label46.Name = "Label46"
+        Me.Label46.Text = "Flat / Room / Door / Block No."
         Me.Label47.AutoSize = True
         Me.Label47.Name = "Label47"
+        Me.Label47.Text = "Name of Premises / Building / Village"
         Me.Label48.AutoSize = True
         Me.Label48.Name = "Label48"
+        Me.Label48.Text = "Road / Street / Lane / Post Office"
         Me.Label49.AutoSize = True
         Me.Label49.Name = "Label49"
+        Me.Label49.Text = "Area / Locality / Taluka / Sub-Division"
         Me.txtOffDist.Name = "txtOffDist"
         Me.txtOffFlat.Name = "txtOffFlat"
         Me.Label50.AutoSize = True
         Me.Label50.Name = "Label50"
+        Me.Label50.Text = "Town / City / District"
         Me.Label51.AutoSize = True
         Me.Label51.Name = "Label51"
+        Me.Label51.Text = "State / Union Territory"
         Me.Label52.AutoSize = True
         Me.Label52.Name = "Label52"
+        Me.Label52.Text = "PIN Code"
         Me.txtOfficeName.Name = "txtOfficeName"
         Me.Label45.AutoSize = True
         Me.Label45.Name = "Label45"
+        Me.Label45.Text = "Name of Office"
         Me.Label54.AutoSize = True
         Me.Label54.Name = "Label54"
-        Me.optCommAddr2.Text = "CommAddr2"
+        Me.optCommAddr2.Text = "Office"
         Me.optCommAddr2.AutoSize = True
         Me.optCommAddr2.Name = "optCommAddr2"
-        Me.optCommAddr1.Text = "CommAddr1"
+        Me.optCommAddr1.Text = "Residence"
         Me.optCommAddr1.AutoSize = True
         Me.optCommAddr1.Name = "optCommAddr1"
         Me.Label53.AutoSize = True
         Me.Label53.Name = "Label53"
+        Me.Label53.Text = "8. Address for Communication"
         Me.Label58.AutoSize = True
         Me.Label58.Name = "Label58"
+        Me.Label58.Text = "Telephone / Mobile Number"
         Me.Label57.AutoSize = True
         Me.Label57.Name = "Label57"
+        Me.Label57.Text = "Area / STD Code"
         Me.Label56.AutoSize = True
         Me.Label56.Name = "Label56"
+        Me.Label56.Text = "Country Code"
         Me.Label55.AutoSize = True
         Me.Label55.Name = "Label55"
+        Me.Label55.Text = "9. Telephone Number and Email ID:"
         Me.txtEmail.Name = "txtEmail"
         Me.txtPhone.Name = "txtPhone"
         Me.txtSTDCode.Name = "txtSTDCode"
         Me.txtCountryCode.Name = "txtCountryCode"
         Me.Label59.AutoSize = True
         Me.Label59.Name = "Label59"
-        Me.chkLtdPartnership.Text = "LtdPartnership"
+        Me.Label59.Text = "Email ID"
+        Me.chkLtdPartnership.Text = "Limited Liability Partnership"
         Me.chkLtdPartnership.AutoSize = True
         Me.chkLtdPartnership.Name = "chkLtdPartnership"
         Me.chkGovernment.Text = "Government"
         Me.chkGovernment.AutoSize = True
         Me.chkGovernment.Name = "chkGovernment"
-        Me.chkBOI.Text = "BOI"
+        Me.chkBOI.Text = "Body of Individuals"
         Me.chkBOI.AutoSize = True
         Me.chkBOI.Name = "chkBOI"
-        Me.chkAOP.Text = "AOP"
+        Me.chkAOP.Text = "Association of Persons"
         Me.chkAOP.AutoSize = True
         Me.chkAOP.Name = "chkAOP"
-        Me.chkPartnershipFirm.Text = "PartnershipFirm"
+        Me.chkPartnershipFirm.Text = "Partnership Firm"
         Me.chkPartnershipFirm.AutoSize = True
         Me.chkPartnershipFirm.Name = "chkPartnershipFirm"
         Me.chkCompany.Text = "Company"
         Me.chkCompany.AutoSize = True
         Me.chkCompany.Name = "chkCompany"
-        Me.chkHUF.Text = "HUF"
+        Me.chkHUF.Text = "Hindu Undivided Family"
         Me.chkHUF.AutoSize = True
         Me.chkHUF.Name = "chkHUF"
         Me.chkIndividual.Text = "Individual"
@@ -434,33 +458,36 @@ Partial Class frmForm49A
         Me.chkTrusts.Text = "Trusts"
         Me.chkTrusts.AutoSize = True
         Me.chkTrusts.Name = "chkTrusts"
-        Me.chkAJP.Text = "AJP"
+        Me.chkAJP.Text = "Artificial Juridical Person"
         Me.chkAJP.AutoSize = True
         Me.chkAJP.Name = "chkAJP"
-        Me.chkLocalAuthority.Text = "LocalAuthority"
+        Me.chkLocalAuthority.Text = "Local Authority"
         Me.chkLocalAuthority.AutoSize = True
         Me.chkLocalAuthority.Name = "chkLocalAuthority"
         Me.txtRegNo.Name = "txtRegNo"
         Me.Label60.AutoSize = True
         Me.Label60.Name = "Label60"
+        Me.Label60.Text = "11. Registration Number (for company, firms, LLPs etc.)"
         Me.Label61.AutoSize = True
         Me.Label61.Name = "Label61"
+        Me.Label61.Text = "10. Status of Applicant"
         Me.txtAdharCardNumber.Name = "txtAdharCardNumber"
         Me.Label64.AutoSize = True
         Me.Label64.Name = "Label64"
-        Me.chkNoIncone.Text = "NoIncone"
+        Me.Label64.Text = "12. Aadhaar Number"
+        Me.chkNoIncone.Text = "No income"
         Me.chkNoIncone.AutoSize = True
         Me.chkNoIncone.Name = "chkNoIncone"
-        Me.chkOtherSource.Text = "OtherSource"
+        Me.chkOtherSource.Text = "Income from Other sources"
         Me.chkOtherSource.AutoSize = True
         Me.chkOtherSource.Name = "chkOtherSource"
-        Me.chkCapitalGain.Text = "CapitalGain"
+        Me.chkCapitalGain.Text = "Capital Gains"
         Me.chkCapitalGain.AutoSize = True
         Me.chkCapitalGain.Name = "chkCapitalGain"
-        Me.chkHouse.Text = "House"
+        Me.chkHouse.Text = "Income from House property"
         Me.chkHouse.AutoSize = True
         Me.chkHouse.Name = "chkHouse"
-        Me.chkBusiness.Text = "Business"
+        Me.chkBusiness.Text = "Income from Business / Profession"
         Me.chkBusiness.AutoSize = True
         Me.chkBusiness.Name = "chkBusiness"
         Me.chkSalary.Text = "Salary"
@@ -468,82 +495,105 @@ Partial Class frmForm49A
         Me.chkSalary.Name = "chkSalary"
         Me.Label63.AutoSize = True
         Me.Label63.Name = "Label63"
+        Me.Label63.Text = "13. Source of Income"
         Me.cboBussCode.Name = "cboBussCode"
         Me.Label65.AutoSize = True
         Me.Label65.Name = "Label65"
+        Me.Label65.Text = "Business / Profession Code"
         Me.txtRepMiddleName.Name = "txtRepMiddleName"
         Me.txtRepFirstName.Name = "txtRepFirstName"
         Me.txtRepLastName.Name = "txtRepLastName"
         Me.Label67.AutoSize = True
         Me.Label67.Name = "Label67"
+        Me.Label67.Text = "Last Name / Surname"
         Me.Label68.AutoSize = True
         Me.Label68.Name = "Label68"
+        Me.Label68.Text = "First Name"
         Me.Label69.AutoSize = True
         Me.Label69.Name = "Label69"
-        Me.chkRepPrefix4.Text = "RepPrefix4"
+        Me.Label69.Text = "Middle Name"
+        Me.chkRepPrefix4.Text = "M/s"
         Me.chkRepPrefix4.AutoSize = True
         Me.chkRepPrefix4.Name = "chkRepPrefix4"
-        Me.chkRepPrefix3.Text = "RepPrefix3"
+        Me.chkRepPrefix3.Text = "Kumari"
         Me.chkRepPrefix3.AutoSize = True
         Me.chkRepPrefix3.Name = "chkRepPrefix3"
-        Me.chkRepPrefix2.Text = "RepPrefix2"
+        Me.chkRepPrefix2.Text = "Smt."
         Me.chkRepPrefix2.AutoSize = True
         Me.chkRepPrefix2.Name = "chkRepPrefix2"
-        Me.chkRepPrefix1.Text = "RepPrefix1"
+        Me.chkRepPrefix1.Text = "Shri"
         Me.chkRepPrefix1.AutoSize = True
         Me.chkRepPrefix1.Name = "chkRepPrefix1"
         Me.Label70.AutoSize = True
         Me.Label70.Name = "Label70"
+        Me.Label70.Text = "Title"
         Me.Label66.AutoSize = True
         Me.Label66.Name = "Label66"
+        Me.Label66.Text = "14. Representative Assessee (RA):"
         Me.txtRepPIN.Name = "txtRepPIN"
         Me.txtRepState.Name = "txtRepState"
         Me.txtRepTaluka.Name = "txtRepTaluka"
         Me.txtRepPremises.Name = "txtRepPremises"
         Me.Label71.AutoSize = True
         Me.Label71.Name = "Label71"
+        Me.Label71.Text = "Flat / Room / Door / Block No."
         Me.Label72.AutoSize = True
         Me.Label72.Name = "Label72"
+        Me.Label72.Text = "Name of Premises / Building / Village"
         Me.Label73.AutoSize = True
         Me.Label73.Name = "Label73"
+        Me.Label73.Text = "Road / Street / Lane / Post Office"
         Me.Label74.AutoSize = True
         Me.Label74.Name = "Label74"
+        Me.Label74.Text = "Area / Locality / Taluka / Sub-Division"
         Me.txtRepDist.Name = "txtRepDist"
         Me.txtRepFlat.Name = "txtRepFlat"
         Me.Label75.AutoSize = True
         Me.Label75.Name = "Label75"
+        Me.Label75.Text = "Town / City / District"
         Me.Label76.AutoSize = True
         Me.Label76.Name = "Label76"
+        Me.Label76.Text = "State / Union Territory"
         Me.Label77.AutoSize = True
         Me.Label77.Name = "Label77"
+        Me.Label77.Text = "PIN Code"
         Me.cmdRepAddFill1.Text = "RepAddFill1"
         Me.cmdRepAddFill1.Name = "cmdRepAddFill1"
         Me.Label78.AutoSize = True
         Me.Label78.Name = "Label78"
+        Me.Label78.Text = "Proof of Identity"
         Me.cboProofIdentity.Name = "cboProofIdentity"
         Me.Label79.AutoSize = True
         Me.Label79.Name = "Label79"
+        Me.Label79.Text = "15. Documents submitted as:"
         Me.Label81.AutoSize = True
         Me.Label81.Name = "Label81"
+        Me.Label81.Text = "Proof of Date of Birth"
         Me.cboDOBProof.Name = "cboDOBProof"
         Me.Label80.AutoSize = True
         Me.Label80.Name = "Label80"
+        Me.Label80.Text = "Proof of Address"
         Me.cboProofAddress.Name = "cboProofAddress"
         Me.txtName.Name = "txtName"
         Me.Label84.AutoSize = True
         Me.Label84.Name = "Label84"
         Me.Label83.AutoSize = True
         Me.Label83.Name = "Label83"
+        Me.Label83.Text = "I/We (Name of Applicant)"
         Me.Label82.AutoSize = True
         Me.Label82.Name = "Label82"
+        Me.Label82.Text = "16. Verification:"
         Me.mskVerifyDate.Name = "mskVerifyDate"
         Me.Label87.AutoSize = True
         Me.Label87.Name = "Label87"
+        Me.Label87.Text = "Date"
         Me.txtPlace.Name = "txtPlace"
         Me.Label86.AutoSize = True
         Me.Label86.Name = "Label86"
+        Me.Label86.Text = "Place"
         Me.Label85.AutoSize = True
         Me.Label85.Name = "Label85"
+        Me.Label85.Text = "in the capacity of"
         Me.txtCapacity.Name = "txtCapacity"
         Me.lblID.AutoSize = True
         Me.lblID.Name = "lblID"
@@ -552,7 +602,7 @@ Partial Class frmForm49A
         Me.cmdOffAddFill1.Text = "OffAddFill1"
         Me.cmdOffAddFill1.Name = "cmdOffAddFill1"
         Me.Panel1.Name = "Panel1"
-        Me.chkOldForm.Text = "OldForm"
+        Me.chkOldForm.Text = "Old Form"
         Me.chkOldForm.AutoSize = True
         Me.chkOldForm.Name = "chkOldForm"
         Me.GroupBox1.Name = "GroupBox1"
@@ -560,8 +610,10 @@ Partial Class frmForm49A
         Me.txtLeft.Name = "txtLeft"
         Me.Label2.AutoSize = True
         Me.Label2.Name = "Label2"
+        Me.Label2.Text = "Left Margin (mm)"
         Me.Label88.AutoSize = True
         Me.Label88.Name = "Label88"
+        Me.Label88.Text = "Top Margin (mm)"
         Me.btnSave.Text = "Save"
         Me.btnSave.Name = "btnSave"
         Me.btnNew.Text = "New"
@@ -590,13 +642,13 @@ Partial Class frmForm49A
         Me.btnPreviewAnnexure.Name = "btnPreviewAnnexure"
         Me.btnSaveAnnexure.Text = "SaveAnnexure"
         Me.btnSaveAnnexure.Name = "btnSaveAnnexure"
-        Me.radC.Text = "C"
+        Me.radC.Text = "Annexure C"
         Me.radC.AutoSize = True
         Me.radC.Name = "radC"
-        Me.radB.Text = "B"
+        Me.radB.Text = "Annexure B"
         Me.radB.AutoSize = True
         Me.radB.Name = "radB"
-        Me.radA.Text = "A"
+        Me.radA.Text = "Annexure A"
         Me.radA.AutoSize = True
         Me.radA.Name = "radA"
         Me.btnCloseAnnexure.Text = "CloseAnnexure"
@@ -607,90 +659,119 @@ Partial Class frmForm49A
         Me.mskADate.Name = "mskADate"
         Me.Label110.AutoSize = True
         Me.Label110.Name = "Label110"
+        Me.Label110.Text = "Date"
         Me.txtAPlace.Name = "txtAPlace"
         Me.Label109.AutoSize = True
         Me.Label109.Name = "Label109"
+        Me.Label109.Text = "Place"
         Me.Label108.AutoSize = True
         Me.Label108.Name = "Label108"
         Me.txtAMobile.Name = "txtAMobile"
         Me.Label107.AutoSize = True
         Me.Label107.Name = "Label107"
+        Me.Label107.Text = "Mobile No."
         Me.txtATelephone.Name = "txtATelephone"
         Me.Label106.AutoSize = True
         Me.Label106.Name = "Label106"
+        Me.Label106.Text = "Telephone No."
         Me.txtAIDCardNo.Name = "txtAIDCardNo"
         Me.Label105.AutoSize = True
         Me.Label105.Name = "Label105"
+        Me.Label105.Text = "Identity Card No."
         Me.txtADepartment.Name = "txtADepartment"
         Me.Label104.AutoSize = True
         Me.Label104.Name = "Label104"
+        Me.Label104.Text = "Department"
         Me.txtAIssuerDesignation.Name = "txtAIssuerDesignation"
         Me.Label103.AutoSize = True
         Me.Label103.Name = "Label103"
+        Me.Label103.Text = "Designation"
         Me.txtAIssuerName.Name = "txtAIssuerName"
         Me.Label102.AutoSize = True
         Me.Label102.Name = "Label102"
+        Me.Label102.Text = "Name"
         Me.txtAIssuerAddress.Name = "txtAIssuerAddress"
         Me.Label101.AutoSize = True
         Me.Label101.Name = "Label101"
+        Me.Label101.Text = "Address"
         Me.Label100.AutoSize = True
         Me.Label100.Name = "Label100"
+        Me.Label100.Text = "Certified by:"
         Me.txtAPreviousName.Name = "txtAPreviousName"
         Me.Label99.AutoSize = True
         Me.Label99.Name = "Label99"
+        Me.Label99.Text = "Previously Known as"
         Me.txtAOfficeAddress.Name = "txtAOfficeAddress"
         Me.Label98.AutoSize = True
         Me.Label98.Name = "Label98"
+        Me.Label98.Text = "Office Address"
         Me.txtAResAddress.Name = "txtAResAddress"
         Me.Label97.AutoSize = True
         Me.Label97.Name = "Label97"
+        Me.Label97.Text = "Residential Address"
         Me.mskADOB.Name = "mskADOB"
         Me.Label96.AutoSize = True
         Me.Label96.Name = "Label96"
+        Me.Label96.Text = "Date of Birth"
         Me.txtAFatherName.Name = "txtAFatherName"
         Me.Label95.AutoSize = True
         Me.Label95.Name = "Label95"
+        Me.Label95.Text = "Father's Full Name"
         Me.txtAName.Name = "txtAName"
         Me.Label94.AutoSize = True
         Me.Label94.Name = "Label94"
+        Me.Label94.Text = "Full Name"
         Me.Label93.AutoSize = True
         Me.Label93.Name = "Label93"
         Me.txtAVFather.Name = "txtAVFather"
         Me.Label92.AutoSize = True
         Me.Label92.Name = "Label92"
+        Me.Label92.Text = "Father's Name"
         Me.txtAVerName.Name = "txtAVerName"
         Me.Label91.AutoSize = True
         Me.Label91.Name = "Label91"
+        Me.Label91.Text = "Name of Applicant"
         Me.Label90.AutoSize = True
         Me.Label90.Name = "Label90"
+        Me.Label90.Text = "Annexure A:"
         Me.grpAnnexureC.Name = "grpAnnexureC"
         Me.mskCDate.Name = "mskCDate"
         Me.Label143.AutoSize = True
         Me.Label143.Name = "Label143"
+        Me.Label143.Text = "Date"
         Me.txtCPlace.Name = "txtCPlace"
         Me.Label142.AutoSize = True
         Me.Label142.Name = "Label142"
+        Me.Label142.Text = "Place"
         Me.txtCMobileNo.Name = "txtCMobileNo"
         Me.Label141.AutoSize = True
         Me.Label141.Name = "Label141"
+        Me.Label141.Text = "Mobile No."
         Me.txtCTelePhoneNo.Name = "txtCTelePhoneNo"
         Me.Label140.AutoSize = True
         Me.Label140.Name = "Label140"
+        Me.Label140.Text = "Telephone No."
         Me.txtCOfficeAddress.Name = "txtCOfficeAddress"
         Me.Label1.AutoSize = True
         Me.Label1.Name = "Label1"
+        Me.Label1.Text = "Saved Application"
         Me.cboPendingPAN.Name = "cboPendingPAN"
         Me.Label3.AutoSize = True
         Me.Label3.Name = "Label3"
+        Me.Label3.Text = "Assessing Officer (AO Code):"
         Me.pnl49A.Name = "pnl49A"
         Me.Label5.AutoSize = True
         Me.Label5.Name = "Label5"
+        Me.Label5.Text = "AO Type"
         Me.Label4.AutoSize = True
         Me.Label4.Name = "Label4"
+        Me.Label4.Text = "Area Code"
         Me.Label7.AutoSize = True
         Me.Label7.Name = "Label7"
+        Me.Label7.Text = "AO No."
         Me.Label6.AutoSize = True
         Me.Label6.Name = "Label6"
+        Me.Label6.Text = "Range Code"
         Me.txtAreaCode.Name = "txtAreaCode"
         Me.Label11.AutoSize = True
         Me.Label11.Name = "Label11"
@@ -705,11 +786,14 @@ Partial Class frmForm49A
         Me.txtAOType.Name = "txtAOType"
         Me.Label12.AutoSize = True
         Me.Label12.Name = "Label12"
+        Me.Label12.Text = "1. Full Name: Title"
         Me.Label13.AutoSize = True
         Me.Label13.Name = "Label13"
+        Me.Label13.Text = "Last Name / Surname"
         Me.Label14.AutoSize = True
         Me.Label14.Name = "Label14"
-        Me.chkPrefix1.Text = "Prefix1"
+        Me.Label14.Text = "First Name"
+        Me.chkPrefix1.Text = "Shri"
         Me.chkPrefix1.AutoSize = True
         Me.chkPrefix1.Name = "chkPrefix1"
         Me.Check1.Text = "Check1"
@@ -723,25 +807,28 @@ Partial Class frmForm49A
         Me.Label16.Name = "Label16"
         Me.Label15.AutoSize = True
         Me.Label15.Name = "Label15"
-        Me.chkPrefix4.Text = "Prefix4"
+        Me.Label15.Text = "Middle Name"
+        Me.chkPrefix4.Text = "M/s"
         Me.chkPrefix4.AutoSize = True
         Me.chkPrefix4.Name = "chkPrefix4"
-        Me.chkPrefix3.Text = "Prefix3"
+        Me.chkPrefix3.Text = "Kumari"
         Me.chkPrefix3.AutoSize = True
         Me.chkPrefix3.Name = "chkPrefix3"
-        Me.chkPrefix2.Text = "Prefix2"
+        Me.chkPrefix2.Text = "Smt."
         Me.chkPrefix2.AutoSize = True
         Me.chkPrefix2.Name = "chkPrefix2"
         Me.txtMiddleName.Name = "txtMiddleName"
         Me.txtAbbreviation.Name = "txtAbbreviation"
         Me.Label18.AutoSize = True
         Me.Label18.Name = "Label18"
+        Me.Label18.Text = "2. Abbreviation of the name to be printed on the PAN card"
         Me.Label19.AutoSize = True
         Me.Label19.Name = "Label19"
-        Me.chkOtherNameNo.Text = "OtherNameNo"
+        Me.Label19.Text = "3. Have you ever been known by any other name?"
+        Me.chkOtherNameNo.Text = "No"
         Me.chkOtherNameNo.AutoSize = True
         Me.chkOtherNameNo.Name = "chkOtherNameNo"
-        Me.chkOtherNameYes.Text = "OtherNameYes"
+        Me.chkOtherNameYes.Text = "Yes"
         Me.chkOtherNameYes.AutoSize = True
         Me.chkOtherNameYes.Name = "chkOtherNameYes"
         Me.Check2.Text = "Check2"
@@ -749,160 +836,201 @@ Partial Class frmForm49A
         Me.Check2.Name = "Check2"
         Me.Label20.AutoSize = True
         Me.Label20.Name = "Label20"
+        Me.Label20.Text = "If yes, Title"
         Me.Label21.AutoSize = True
         Me.Label21.Name = "Label21"
-        Me.chkOtherPrefix4.Text = "OtherPrefix4"
+        Me.Label21.Text = "Last Name / Surname"
+        Me.chkOtherPrefix4.Text = "M/s"
         Me.chkOtherPrefix4.AutoSize = True
         Me.chkOtherPrefix4.Name = "chkOtherPrefix4"
-        Me.chkOtherPrefix3.Text = "OtherPrefix3"
+        Me.chkOtherPrefix3.Text = "Kumari"
         Me.chkOtherPrefix3.AutoSize = True
         Me.chkOtherPrefix3.Name = "chkOtherPrefix3"
-        Me.chkOtherPrefix2.Text = "OtherPrefix2"
+        Me.chkOtherPrefix2.Text = "Smt."
         Me.chkOtherPrefix2.AutoSize = True
         Me.chkOtherPrefix2.Name = "chkOtherPrefix2"
-        Me.chkOtherPrefix1.Text = "OtherPrefix1"
+        Me.chkOtherPrefix1.Text = "Shri"
         Me.chkOtherPrefix1.AutoSize = True
         Me.chkOtherPrefix1.Name = "chkOtherPrefix1"
         Me.Label22.AutoSize = True
         Me.Label22.Name = "Label22"
+        Me.Label22.Text = "First Name"
         Me.txtOthMiddleName.Name = "txtOthMiddleName"
         Me.txtOthFirstName.Name = "txtOthFirstName"
         Me.txtOthLastName.Name = "txtOthLastName"
         Me.Label23.AutoSize = True
         Me.Label23.Name = "Label23"
+        Me.Label23.Text = "Middle Name"
         Me.Label24.AutoSize = True
         Me.Label24.Name = "Label24"
         Me.Label25.AutoSize = True
         Me.Label25.Name = "Label25"
         Me.Label26.AutoSize = True
         Me.Label26.Name = "Label26"
+        Me.Label26.Text = "4. Gender"
         Me.Label27.AutoSize = True
         Me.Label27.Name = "Label27"
-        Me.chkSexFemale.Text = "SexFemale"
+        Me.Label27.Text = "Name to be printed on the PAN card"
+        Me.chkSexFemale.Text = "Female"
         Me.chkSexFemale.AutoSize = True
         Me.chkSexFemale.Name = "chkSexFemale"
-        Me.chkSexMale.Text = "SexMale"
+        Me.chkSexMale.Text = "Male"
         Me.chkSexMale.AutoSize = True
         Me.chkSexMale.Name = "chkSexMale"
         Me.mskDOB.Name = "mskDOB"
         Me.Label28.AutoSize = True
         Me.Label28.Name = "Label28"
+        Me.Label28.Text = "5. Date of Birth / Incorporation / Agreement / Partnership or Trust Deed / Formation"
         Me.txtFatherMiddleName.Name = "txtFatherMiddleName"
         Me.txtFatherLastName.Name = "txtFatherLastName"
         Me.Label31.AutoSize = True
         Me.Label31.Name = "Label31"
+        Me.Label31.Text = "Father's Middle Name"
         Me.Label32.AutoSize = True
         Me.Label32.Name = "Label32"
+        Me.Label32.Text = "Mother's Last Name / Surname"
         Me.Label33.AutoSize = True
         Me.Label33.Name = "Label33"
+        Me.Label33.Text = "Mother's First Name"
         Me.Label30.AutoSize = True
         Me.Label30.Name = "Label30"
+        Me.Label30.Text = "Father's First Name"
         Me.Label29.AutoSize = True
         Me.Label29.Name = "Label29"
+        Me.Label29.Text = "Father's Last Name / Surname"
         Me.txtMotherMiddleName.Name = "txtMotherMiddleName"
         Me.txtMotherFirstName.Name = "txtMotherFirstName"
         Me.txtMotherLastName.Name = "txtMotherLastName"
-        Me.chkMothersName.Text = "MothersName"
+        Me.chkMothersName.Text = "Mother's Name"
         Me.chkMothersName.AutoSize = True
         Me.chkMothersName.Name = "chkMothersName"
-        Me.chkFathersName.Text = "FathersName"
+        Me.chkFathersName.Text = "Father's Name"
         Me.chkFathersName.AutoSize = True
         Me.chkFathersName.Name = "chkFathersName"
         Me.Label34.AutoSize = True
         Me.Label34.Name = "Label34"
+        Me.Label34.Text = "Mother's Middle Name"
         Me.Label139.AutoSize = True
         Me.Label139.Name = "Label139"
+        Me.Label139.Text = "Office Address"
         Me.txtCPAN.Name = "txtCPAN"
         Me.Label138.AutoSize = True
         Me.Label138.Name = "Label138"
+        Me.Label138.Text = "PAN"
         Me.txtCDesignation.Name = "txtCDesignation"
         Me.Label137.AutoSize = True
         Me.Label137.Name = "Label137"
+        Me.Label137.Text = "Designation"
         Me.txtCName.Name = "txtCName"
         Me.Label136.AutoSize = True
         Me.Label136.Name = "Label136"
+        Me.Label136.Text = "Full Name"
         Me.Label135.AutoSize = True
         Me.Label135.Name = "Label135"
+        Me.Label135.Text = "Certified by:"
         Me.Label134.AutoSize = True
         Me.Label134.Name = "Label134"
         Me.txtCAccountNo.Name = "txtCAccountNo"
         Me.Label133.AutoSize = True
         Me.Label133.Name = "Label133"
+        Me.Label133.Text = "Bank Account No."
         Me.txtCVerFather.Name = "txtCVerFather"
         Me.Label132.AutoSize = True
         Me.Label132.Name = "Label132"
+        Me.Label132.Text = "Father's Name"
         Me.txtCVerName.Name = "txtCVerName"
         Me.Label131.AutoSize = True
         Me.Label131.Name = "Label131"
+        Me.Label131.Text = "Name of Applicant"
         Me.Label130.AutoSize = True
         Me.Label130.Name = "Label130"
+        Me.Label130.Text = "Annexure C:"
         Me.grpAnnexureB.Name = "grpAnnexureB"
         Me.mskBDate.Name = "mskBDate"
         Me.Label129.AutoSize = True
         Me.Label129.Name = "Label129"
+        Me.Label129.Text = "Date"
         Me.txtBPlace.Name = "txtBPlace"
         Me.Label128.AutoSize = True
         Me.Label128.Name = "Label128"
+        Me.Label128.Text = "Place"
         Me.txtBMobile.Name = "txtBMobile"
         Me.Label127.AutoSize = True
         Me.Label127.Name = "Label127"
+        Me.Label127.Text = "Mobile No."
         Me.txtBTelephone.Name = "txtBTelephone"
         Me.Label126.AutoSize = True
         Me.Label126.Name = "Label126"
+        Me.Label126.Text = "Telephone No."
         Me.txtBOfficeAddress.Name = "txtBOfficeAddress"
         Me.Label125.AutoSize = True
         Me.Label125.Name = "Label125"
+        Me.Label125.Text = "Office Address"
         Me.txtBPAN.Name = "txtBPAN"
         Me.Label124.AutoSize = True
         Me.Label124.Name = "Label124"
+        Me.Label124.Text = "PAN"
         Me.txtBDesignation.Name = "txtBDesignation"
         Me.Label123.AutoSize = True
         Me.Label123.Name = "Label123"
+        Me.Label123.Text = "Designation"
         Me.txtBFullName.Name = "txtBFullName"
         Me.Label122.AutoSize = True
         Me.Label122.Name = "Label122"
+        Me.Label122.Text = "Full Name"
         Me.Label121.AutoSize = True
         Me.Label121.Name = "Label121"
+        Me.Label121.Text = "Certified by:"
         Me.txtBCompanyPAN.Name = "txtBCompanyPAN"
         Me.Label120.AutoSize = True
         Me.Label120.Name = "Label120"
+        Me.Label120.Text = "Company's PAN"
         Me.txtBRegNo.Name = "txtBRegNo"
         Me.Label119.AutoSize = True
         Me.Label119.Name = "Label119"
+        Me.Label119.Text = "Company's Registration No."
         Me.txtBResAddress.Name = "txtBResAddress"
         Me.Label118.AutoSize = True
         Me.Label118.Name = "Label118"
+        Me.Label118.Text = "Residential Address"
         Me.Label117.AutoSize = True
         Me.Label117.Name = "Label117"
         Me.txtBCompanyAddress.Name = "txtBCompanyAddress"
         Me.Label116.AutoSize = True
         Me.Label116.Name = "Label116"
+        Me.Label116.Text = "Company's Address"
         Me.Label115.AutoSize = True
         Me.Label115.Name = "Label115"
         Me.txtBSince.Name = "txtBSince"
         Me.Label114.AutoSize = True
         Me.Label114.Name = "Label114"
+        Me.Label114.Text = "Employed Since"
         Me.txtBVerFather.Name = "txtBVerFather"
         Me.Label113.AutoSize = True
         Me.Label113.Name = "Label113"
+        Me.Label113.Text = "Father's Name"
         Me.txtBVerName.Name = "txtBVerName"
         Me.Label112.AutoSize = True
         Me.Label112.Name = "Label112"
+        Me.Label112.Text = "Name of Applicant"
         Me.Label111.AutoSize = True
         Me.Label111.Name = "Label111"
+        Me.Label111.Text = "Annexure B:"
         Me.btnFillFromAssesseeIndex.Text = "FillFromAssesseeIndex"
         Me.btnFillFromAssesseeIndex.Name = "btnFillFromAssesseeIndex"
         Me.txtAadharName.Name = "txtAadharName"
         Me.txtAadharId.Name = "txtAadharId"
         Me.Label145.AutoSize = True
         Me.Label145.Name = "Label145"
+        Me.Label145.Text = "Name as per Aadhaar"
         Me.Label144.AutoSize = True
         Me.Label144.Name = "Label144"
+        Me.Label144.Text = "Enrolment ID of Aadhaar application"
         Me.Label62.AutoSize = True
         Me.Label62.Name = "Label62"
         Me.Label89.AutoSize = True
         Me.Label89.Name = "Label89"
-        Me.chkPreprinted.Text = "Preprinted"
+        Me.chkPreprinted.Text = "Pre-printed Form"
         Me.chkPreprinted.AutoSize = True
         Me.chkPreprinted.Name = "chkPreprinted"
         Me.btnBlankForm.Text = "BlankForm"
@@ -910,332 +1038,47 @@ Partial Class frmForm49A
         Me.chkTransgender.Text = "Transgender"
         Me.chkTransgender.AutoSize = True
         Me.chkTransgender.Name = "chkTransgender"
-        Me.chkMotherIsSingleParentNo.Text = "MotherIsSingleParentNo"
+        Me.chkMotherIsSingleParentNo.Text = "No"
         Me.chkMotherIsSingleParentNo.AutoSize = True
         Me.chkMotherIsSingleParentNo.Name = "chkMotherIsSingleParentNo"
-        Me.chkMotherIsSingleParentYes.Text = "MotherIsSingleParentYes"
+        Me.chkMotherIsSingleParentYes.Text = "Yes"
         Me.chkMotherIsSingleParentYes.AutoSize = True
         Me.chkMotherIsSingleParentYes.Name = "chkMotherIsSingleParentYes"
         Me.Label146.AutoSize = True
         Me.Label146.Name = "Label146"
-        Me.pnlLayout.Controls.Add(Me.txtResFlat)
-        Me.pnlLayout.Controls.Add(Me.Label37)
-        Me.pnlLayout.Controls.Add(Me.Label38)
-        Me.pnlLayout.Controls.Add(Me.Label39)
-        Me.pnlLayout.Controls.Add(Me.Label36)
-        Me.pnlLayout.Controls.Add(Me.Label35)
-        Me.pnlLayout.Controls.Add(Me.txtResDist)
-        Me.pnlLayout.Controls.Add(Me.txtResPremises)
-        Me.pnlLayout.Controls.Add(Me.Label43)
-        Me.pnlLayout.Controls.Add(Me.Label40)
-        Me.pnlLayout.Controls.Add(Me.Label41)
-        Me.pnlLayout.Controls.Add(Me.Label42)
-        Me.pnlLayout.Controls.Add(Me.txtResPIN)
-        Me.pnlLayout.Controls.Add(Me.txtResState)
-        Me.pnlLayout.Controls.Add(Me.txtResTaluka)
-        Me.pnlLayout.Controls.Add(Me.Label44)
-        Me.pnlLayout.Controls.Add(Me.txtOffPIN)
-        Me.pnlLayout.Controls.Add(Me.txtOffState)
-        Me.pnlLayout.Controls.Add(Me.txtOffTaluka)
-        Me.pnlLayout.Controls.Add(Me.txtOffPremises)
-        Me.pnlLayout.Controls.Add(Me.Label46)
-        Me.pnlLayout.Controls.Add(Me.Label47)
-        Me.pnlLayout.Controls.Add(Me.Label48)
-        Me.pnlLayout.Controls.Add(Me.Label49)
-        Me.pnlLayout.Controls.Add(Me.txtOffDist)
-        Me.pnlLayout.Controls.Add(Me.txtOffFlat)
-        Me.pnlLayout.Controls.Add(Me.Label50)
-        Me.pnlLayout.Controls.Add(Me.Label51)
-        Me.pnlLayout.Controls.Add(Me.Label52)
-        Me.pnlLayout.Controls.Add(Me.txtOfficeName)
-        Me.pnlLayout.Controls.Add(Me.Label45)
-        Me.pnlLayout.Controls.Add(Me.Label54)
-        Me.pnlLayout.Controls.Add(Me.optCommAddr2)
-        Me.pnlLayout.Controls.Add(Me.optCommAddr1)
-        Me.pnlLayout.Controls.Add(Me.Label53)
-        Me.pnlLayout.Controls.Add(Me.Label58)
-        Me.pnlLayout.Controls.Add(Me.Label57)
-        Me.pnlLayout.Controls.Add(Me.Label56)
-        Me.pnlLayout.Controls.Add(Me.Label55)
-        Me.pnlLayout.Controls.Add(Me.txtEmail)
-        Me.pnlLayout.Controls.Add(Me.txtPhone)
-        Me.pnlLayout.Controls.Add(Me.txtSTDCode)
-        Me.pnlLayout.Controls.Add(Me.txtCountryCode)
-        Me.pnlLayout.Controls.Add(Me.Label59)
-        Me.pnlLayout.Controls.Add(Me.chkLtdPartnership)
-        Me.pnlLayout.Controls.Add(Me.chkGovernment)
-        Me.pnlLayout.Controls.Add(Me.chkBOI)
-        Me.pnlLayout.Controls.Add(Me.chkAOP)
-        Me.pnlLayout.Controls.Add(Me.chkPartnershipFirm)
-        Me.pnlLayout.Controls.Add(Me.chkCompany)
-        Me.pnlLayout.Controls.Add(Me.chkHUF)
-        Me.pnlLayout.Controls.Add(Me.chkIndividual)
-        Me.pnlLayout.Controls.Add(Me.txtFatherFirstName)
-        Me.pnlLayout.Controls.Add(Me.chkTrusts)
-        Me.pnlLayout.Controls.Add(Me.chkAJP)
-        Me.pnlLayout.Controls.Add(Me.chkLocalAuthority)
-        Me.pnlLayout.Controls.Add(Me.txtRegNo)
-        Me.pnlLayout.Controls.Add(Me.Label60)
-        Me.pnlLayout.Controls.Add(Me.Label61)
-        Me.pnlLayout.Controls.Add(Me.txtAdharCardNumber)
-        Me.pnlLayout.Controls.Add(Me.Label64)
-        Me.pnlLayout.Controls.Add(Me.chkNoIncone)
-        Me.pnlLayout.Controls.Add(Me.chkOtherSource)
-        Me.pnlLayout.Controls.Add(Me.chkCapitalGain)
-        Me.pnlLayout.Controls.Add(Me.chkHouse)
-        Me.pnlLayout.Controls.Add(Me.chkBusiness)
-        Me.pnlLayout.Controls.Add(Me.chkSalary)
-        Me.pnlLayout.Controls.Add(Me.Label63)
-        Me.pnlLayout.Controls.Add(Me.cboBussCode)
-        Me.pnlLayout.Controls.Add(Me.Label65)
-        Me.pnlLayout.Controls.Add(Me.txtRepMiddleName)
-        Me.pnlLayout.Controls.Add(Me.txtRepFirstName)
-        Me.pnlLayout.Controls.Add(Me.txtRepLastName)
-        Me.pnlLayout.Controls.Add(Me.Label67)
-        Me.pnlLayout.Controls.Add(Me.Label68)
-        Me.pnlLayout.Controls.Add(Me.Label69)
-        Me.pnlLayout.Controls.Add(Me.chkRepPrefix4)
-        Me.pnlLayout.Controls.Add(Me.chkRepPrefix3)
-        Me.pnlLayout.Controls.Add(Me.chkRepPrefix2)
-        Me.pnlLayout.Controls.Add(Me.chkRepPrefix1)
-        Me.pnlLayout.Controls.Add(Me.Label70)
-        Me.pnlLayout.Controls.Add(Me.Label66)
-        Me.pnlLayout.Controls.Add(Me.txtRepPIN)
-        Me.pnlLayout.Controls.Add(Me.txtRepState)
-        Me.pnlLayout.Controls.Add(Me.txtRepTaluka)
-        Me.pnlLayout.Controls.Add(Me.txtRepPremises)
-        Me.pnlLayout.Controls.Add(Me.Label71)
-        Me.pnlLayout.Controls.Add(Me.Label72)
-        Me.pnlLayout.Controls.Add(Me.Label73)
-        Me.pnlLayout.Controls.Add(Me.Label74)
-        Me.pnlLayout.Controls.Add(Me.txtRepDist)
-        Me.pnlLayout.Controls.Add(Me.txtRepFlat)
-        Me.pnlLayout.Controls.Add(Me.Label75)
-        Me.pnlLayout.Controls.Add(Me.Label76)
-        Me.pnlLayout.Controls.Add(Me.Label77)
-        Me.pnlLayout.Controls.Add(Me.cmdRepAddFill1)
-        Me.pnlLayout.Controls.Add(Me.Label78)
-        Me.pnlLayout.Controls.Add(Me.cboProofIdentity)
-        Me.pnlLayout.Controls.Add(Me.Label79)
-        Me.pnlLayout.Controls.Add(Me.Label81)
-        Me.pnlLayout.Controls.Add(Me.cboDOBProof)
-        Me.pnlLayout.Controls.Add(Me.Label80)
-        Me.pnlLayout.Controls.Add(Me.cboProofAddress)
-        Me.pnlLayout.Controls.Add(Me.txtName)
-        Me.pnlLayout.Controls.Add(Me.Label84)
-        Me.pnlLayout.Controls.Add(Me.Label83)
-        Me.pnlLayout.Controls.Add(Me.Label82)
-        Me.pnlLayout.Controls.Add(Me.mskVerifyDate)
-        Me.pnlLayout.Controls.Add(Me.Label87)
-        Me.pnlLayout.Controls.Add(Me.txtPlace)
-        Me.pnlLayout.Controls.Add(Me.Label86)
-        Me.pnlLayout.Controls.Add(Me.Label85)
-        Me.pnlLayout.Controls.Add(Me.txtCapacity)
-        Me.pnlLayout.Controls.Add(Me.lblID)
-        Me.pnlLayout.Controls.Add(Me.cmdResAddFill1)
-        Me.pnlLayout.Controls.Add(Me.cmdOffAddFill1)
-        Me.pnlLayout.Controls.Add(Me.chkOldForm)
-        Me.pnlLayout.Controls.Add(Me.txtTop)
-        Me.pnlLayout.Controls.Add(Me.txtLeft)
-        Me.pnlLayout.Controls.Add(Me.Label2)
-        Me.pnlLayout.Controls.Add(Me.Label88)
-        Me.pnlLayout.Controls.Add(Me.btnSave)
-        Me.pnlLayout.Controls.Add(Me.btnNew)
-        Me.pnlLayout.Controls.Add(Me.btnPreview)
-        Me.pnlLayout.Controls.Add(Me.btnPrint)
-        Me.pnlLayout.Controls.Add(Me.btnDeleteForm)
-        Me.pnlLayout.Controls.Add(Me.btnOnlineForm)
-        Me.pnlLayout.Controls.Add(Me.btnAnnexureABC)
-        Me.pnlLayout.Controls.Add(Me.btnInstruction)
-        Me.pnlLayout.Controls.Add(Me.lblAssesseeNo)
-        Me.pnlLayout.Controls.Add(Me.txtRepPO)
-        Me.pnlLayout.Controls.Add(Me.txtOffPO)
-        Me.pnlLayout.Controls.Add(Me.txtResPO)
-        Me.pnlLayout.Controls.Add(Me.btnPrintAnnexure)
-        Me.pnlLayout.Controls.Add(Me.btnPreviewAnnexure)
-        Me.pnlLayout.Controls.Add(Me.btnSaveAnnexure)
-        Me.pnlLayout.Controls.Add(Me.radC)
-        Me.pnlLayout.Controls.Add(Me.radB)
-        Me.pnlLayout.Controls.Add(Me.radA)
-        Me.pnlLayout.Controls.Add(Me.btnCloseAnnexure)
-        Me.pnlLayout.Controls.Add(Me.btnClose)
-        Me.pnlLayout.Controls.Add(Me.mskADate)
-        Me.pnlLayout.Controls.Add(Me.Label110)
-        Me.pnlLayout.Controls.Add(Me.txtAPlace)
-        Me.pnlLayout.Controls.Add(Me.Label109)
-        Me.pnlLayout.Controls.Add(Me.Label108)
-        Me.pnlLayout.Controls.Add(Me.txtAMobile)
-        Me.pnlLayout.Controls.Add(Me.Label107)
-        Me.pnlLayout.Controls.Add(Me.txtATelephone)
-        Me.pnlLayout.Controls.Add(Me.Label106)
-        Me.pnlLayout.Controls.Add(Me.txtAIDCardNo)
-        Me.pnlLayout.Controls.Add(Me.Label105)
-        Me.pnlLayout.Controls.Add(Me.txtADepartment)
-        Me.pnlLayout.Controls.Add(Me.Label104)
-        Me.pnlLayout.Controls.Add(Me.txtAIssuerDesignation)
-        Me.pnlLayout.Controls.Add(Me.Label103)
-        Me.pnlLayout.Controls.Add(Me.txtAIssuerName)
-        Me.pnlLayout.Controls.Add(Me.Label102)
-        Me.pnlLayout.Controls.Add(Me.txtAIssuerAddress)
-        Me.pnlLayout.Controls.Add(Me.Label101)
-        Me.pnlLayout.Controls.Add(Me.Label100)
-        Me.pnlLayout.Controls.Add(Me.txtAPreviousName)
-        Me.pnlLayout.Controls.Add(Me.Label99)
-        Me.pnlLayout.Controls.Add(Me.txtAOfficeAddress)
-        Me.pnlLayout.Controls.Add(Me.Label98)
-        Me.pnlLayout.Controls.Add(Me.txtAResAddress)
-        Me.pnlLayout.Controls.Add(Me.Label97)
-        Me.pnlLayout.Controls.Add(Me.mskADOB)
-        Me.pnlLayout.Controls.Add(Me.Label96)
-        Me.pnlLayout.Controls.Add(Me.txtAFatherName)
-        Me.pnlLayout.Controls.Add(Me.Label95)
-        Me.pnlLayout.Controls.Add(Me.txtAName)
-        Me.pnlLayout.Controls.Add(Me.Label94)
-        Me.pnlLayout.Controls.Add(Me.Label93)
-        Me.pnlLayout.Controls.Add(Me.txtAVFather)
-        Me.pnlLayout.Controls.Add(Me.Label92)
-        Me.pnlLayout.Controls.Add(Me.txtAVerName)
-        Me.pnlLayout.Controls.Add(Me.Label91)
-        Me.pnlLayout.Controls.Add(Me.Label90)
-        Me.pnlLayout.Controls.Add(Me.mskCDate)
-        Me.pnlLayout.Controls.Add(Me.Label143)
-        Me.pnlLayout.Controls.Add(Me.txtCPlace)
-        Me.pnlLayout.Controls.Add(Me.Label142)
-        Me.pnlLayout.Controls.Add(Me.txtCMobileNo)
-        Me.pnlLayout.Controls.Add(Me.Label141)
-        Me.pnlLayout.Controls.Add(Me.txtCTelePhoneNo)
-        Me.pnlLayout.Controls.Add(Me.Label140)
-        Me.pnlLayout.Controls.Add(Me.txtCOfficeAddress)
-        Me.pnlLayout.Controls.Add(Me.Label1)
-        Me.pnlLayout.Controls.Add(Me.cboPendingPAN)
-        Me.pnlLayout.Controls.Add(Me.Label3)
-        Me.pnlLayout.Controls.Add(Me.Label5)
-        Me.pnlLayout.Controls.Add(Me.Label4)
-        Me.pnlLayout.Controls.Add(Me.Label7)
-        Me.pnlLayout.Controls.Add(Me.Label6)
-        Me.pnlLayout.Controls.Add(Me.txtAreaCode)
-        Me.pnlLayout.Controls.Add(Me.Label11)
-        Me.pnlLayout.Controls.Add(Me.Label10)
-        Me.pnlLayout.Controls.Add(Me.Label9)
-        Me.pnlLayout.Controls.Add(Me.Label8)
-        Me.pnlLayout.Controls.Add(Me.txtAONo)
-        Me.pnlLayout.Controls.Add(Me.txtRangeCode)
-        Me.pnlLayout.Controls.Add(Me.txtAOType)
-        Me.pnlLayout.Controls.Add(Me.Label12)
-        Me.pnlLayout.Controls.Add(Me.Label13)
-        Me.pnlLayout.Controls.Add(Me.Label14)
-        Me.pnlLayout.Controls.Add(Me.chkPrefix1)
-        Me.pnlLayout.Controls.Add(Me.Check1)
-        Me.pnlLayout.Controls.Add(Me.txtFirstName)
-        Me.pnlLayout.Controls.Add(Me.txtLastName)
-        Me.pnlLayout.Controls.Add(Me.Label17)
-        Me.pnlLayout.Controls.Add(Me.Label16)
-        Me.pnlLayout.Controls.Add(Me.Label15)
-        Me.pnlLayout.Controls.Add(Me.chkPrefix4)
-        Me.pnlLayout.Controls.Add(Me.chkPrefix3)
-        Me.pnlLayout.Controls.Add(Me.chkPrefix2)
-        Me.pnlLayout.Controls.Add(Me.txtMiddleName)
-        Me.pnlLayout.Controls.Add(Me.txtAbbreviation)
-        Me.pnlLayout.Controls.Add(Me.Label18)
-        Me.pnlLayout.Controls.Add(Me.Label19)
-        Me.pnlLayout.Controls.Add(Me.chkOtherNameNo)
-        Me.pnlLayout.Controls.Add(Me.chkOtherNameYes)
-        Me.pnlLayout.Controls.Add(Me.Check2)
-        Me.pnlLayout.Controls.Add(Me.Label20)
-        Me.pnlLayout.Controls.Add(Me.Label21)
-        Me.pnlLayout.Controls.Add(Me.chkOtherPrefix4)
-        Me.pnlLayout.Controls.Add(Me.chkOtherPrefix3)
-        Me.pnlLayout.Controls.Add(Me.chkOtherPrefix2)
-        Me.pnlLayout.Controls.Add(Me.chkOtherPrefix1)
-        Me.pnlLayout.Controls.Add(Me.Label22)
-        Me.pnlLayout.Controls.Add(Me.txtOthMiddleName)
-        Me.pnlLayout.Controls.Add(Me.txtOthFirstName)
-        Me.pnlLayout.Controls.Add(Me.txtOthLastName)
-        Me.pnlLayout.Controls.Add(Me.Label23)
-        Me.pnlLayout.Controls.Add(Me.Label24)
-        Me.pnlLayout.Controls.Add(Me.Label25)
-        Me.pnlLayout.Controls.Add(Me.Label26)
-        Me.pnlLayout.Controls.Add(Me.Label27)
-        Me.pnlLayout.Controls.Add(Me.chkSexFemale)
-        Me.pnlLayout.Controls.Add(Me.chkSexMale)
-        Me.pnlLayout.Controls.Add(Me.mskDOB)
-        Me.pnlLayout.Controls.Add(Me.Label28)
-        Me.pnlLayout.Controls.Add(Me.txtFatherMiddleName)
-        Me.pnlLayout.Controls.Add(Me.txtFatherLastName)
-        Me.pnlLayout.Controls.Add(Me.Label31)
-        Me.pnlLayout.Controls.Add(Me.Label32)
-        Me.pnlLayout.Controls.Add(Me.Label33)
-        Me.pnlLayout.Controls.Add(Me.Label30)
-        Me.pnlLayout.Controls.Add(Me.Label29)
-        Me.pnlLayout.Controls.Add(Me.txtMotherMiddleName)
-        Me.pnlLayout.Controls.Add(Me.txtMotherFirstName)
-        Me.pnlLayout.Controls.Add(Me.txtMotherLastName)
-        Me.pnlLayout.Controls.Add(Me.chkMothersName)
-        Me.pnlLayout.Controls.Add(Me.chkFathersName)
-        Me.pnlLayout.Controls.Add(Me.Label34)
-        Me.pnlLayout.Controls.Add(Me.Label139)
-        Me.pnlLayout.Controls.Add(Me.txtCPAN)
-        Me.pnlLayout.Controls.Add(Me.Label138)
-        Me.pnlLayout.Controls.Add(Me.txtCDesignation)
-        Me.pnlLayout.Controls.Add(Me.Label137)
-        Me.pnlLayout.Controls.Add(Me.txtCName)
-        Me.pnlLayout.Controls.Add(Me.Label136)
-        Me.pnlLayout.Controls.Add(Me.Label135)
-        Me.pnlLayout.Controls.Add(Me.Label134)
-        Me.pnlLayout.Controls.Add(Me.txtCAccountNo)
-        Me.pnlLayout.Controls.Add(Me.Label133)
-        Me.pnlLayout.Controls.Add(Me.txtCVerFather)
-        Me.pnlLayout.Controls.Add(Me.Label132)
-        Me.pnlLayout.Controls.Add(Me.txtCVerName)
-        Me.pnlLayout.Controls.Add(Me.Label131)
-        Me.pnlLayout.Controls.Add(Me.Label130)
-        Me.pnlLayout.Controls.Add(Me.mskBDate)
-        Me.pnlLayout.Controls.Add(Me.Label129)
-        Me.pnlLayout.Controls.Add(Me.txtBPlace)
-        Me.pnlLayout.Controls.Add(Me.Label128)
-        Me.pnlLayout.Controls.Add(Me.txtBMobile)
-        Me.pnlLayout.Controls.Add(Me.Label127)
-        Me.pnlLayout.Controls.Add(Me.txtBTelephone)
-        Me.pnlLayout.Controls.Add(Me.Label126)
-        Me.pnlLayout.Controls.Add(Me.txtBOfficeAddress)
-        Me.pnlLayout.Controls.Add(Me.Label125)
-        Me.pnlLayout.Controls.Add(Me.txtBPAN)
-        Me.pnlLayout.Controls.Add(Me.Label124)
-        Me.pnlLayout.Controls.Add(Me.txtBDesignation)
-        Me.pnlLayout.Controls.Add(Me.Label123)
-        Me.pnlLayout.Controls.Add(Me.txtBFullName)
-        Me.pnlLayout.Controls.Add(Me.Label122)
-        Me.pnlLayout.Controls.Add(Me.Label121)
-        Me.pnlLayout.Controls.Add(Me.txtBCompanyPAN)
-        Me.pnlLayout.Controls.Add(Me.Label120)
-        Me.pnlLayout.Controls.Add(Me.txtBRegNo)
-        Me.pnlLayout.Controls.Add(Me.Label119)
-        Me.pnlLayout.Controls.Add(Me.txtBResAddress)
-        Me.pnlLayout.Controls.Add(Me.Label118)
-        Me.pnlLayout.Controls.Add(Me.Label117)
-        Me.pnlLayout.Controls.Add(Me.txtBCompanyAddress)
-        Me.pnlLayout.Controls.Add(Me.Label116)
-        Me.pnlLayout.Controls.Add(Me.Label115)
-        Me.pnlLayout.Controls.Add(Me.txtBSince)
-        Me.pnlLayout.Controls.Add(Me.Label114)
-        Me.pnlLayout.Controls.Add(Me.txtBVerFather)
-        Me.pnlLayout.Controls.Add(Me.Label113)
-        Me.pnlLayout.Controls.Add(Me.txtBVerName)
-        Me.pnlLayout.Controls.Add(Me.Label112)
-        Me.pnlLayout.Controls.Add(Me.Label111)
-        Me.pnlLayout.Controls.Add(Me.btnFillFromAssesseeIndex)
-        Me.pnlLayout.Controls.Add(Me.txtAadharName)
-        Me.pnlLayout.Controls.Add(Me.txtAadharId)
-        Me.pnlLayout.Controls.Add(Me.Label145)
-        Me.pnlLayout.Controls.Add(Me.Label144)
-        Me.pnlLayout.Controls.Add(Me.Label62)
-        Me.pnlLayout.Controls.Add(Me.Label89)
-        Me.pnlLayout.Controls.Add(Me.chkPreprinted)
-        Me.pnlLayout.Controls.Add(Me.btnBlankForm)
-        Me.pnlLayout.Controls.Add(Me.chkTransgender)
-        Me.pnlLayout.Controls.Add(Me.chkMotherIsSingleParentNo)
-        Me.pnlLayout.Controls.Add(Me.chkMotherIsSingleParentYes)
-        Me.pnlLayout.Controls.Add(Me.Label146)
+        Me.Label146.Text = "6. Whether mother is a single parent"
+        Row(Pair(Me.Label1, Me.cboPendingPAN), Me.btnFillFromAssesseeIndex, Me.chkOldForm, Me.chkPreprinted, Pair(Me.Label2, Me.txtLeft), Pair(Me.Label88, Me.txtTop))
+        Row(Me.Label3, Pair(Me.Label4, Me.txtAreaCode), Pair(Me.Label5, Me.txtAOType), Pair(Me.Label6, Me.txtRangeCode), Pair(Me.Label7, Me.txtAONo))
+        Row(Pair(Me.Label12, Me.chkPrefix1, Me.chkPrefix2, Me.chkPrefix3, Me.chkPrefix4), Me.Check1, Pair(Me.Label13, Me.txtLastName), Pair(Me.Label14, Me.txtFirstName), Pair(Me.Label15, Me.txtMiddleName))
+        Row(Pair(Me.Label18, Me.txtAbbreviation))
+        Row(Pair(Me.Label19, Me.chkOtherNameYes, Me.chkOtherNameNo), Me.Check2)
+        Row(Pair(Me.Label20, Me.chkOtherPrefix1, Me.chkOtherPrefix2, Me.chkOtherPrefix3, Me.chkOtherPrefix4), Pair(Me.Label21, Me.txtOthLastName), Pair(Me.Label22, Me.txtOthFirstName), Pair(Me.Label23, Me.txtOthMiddleName))
+        Row(Pair(Me.Label26, Me.chkSexMale, Me.chkSexFemale, Me.chkTransgender), Pair(Me.Label28, Me.mskDOB))
+        Row(Pair(Me.Label146, Me.chkMotherIsSingleParentYes, Me.chkMotherIsSingleParentNo))
+        Row(Pair(Me.Label29, Me.txtFatherLastName), Pair(Me.Label30, Me.txtFatherFirstName), Pair(Me.Label31, Me.txtFatherMiddleName))
+        Row(Pair(Me.Label32, Me.txtMotherLastName), Pair(Me.Label33, Me.txtMotherFirstName), Pair(Me.Label34, Me.txtMotherMiddleName))
+        Row(Pair(Me.Label27, Me.chkFathersName, Me.chkMothersName))
+        Row(Me.Label35, Pair(Me.Label36, Me.txtResFlat), Pair(Me.Label37, Me.txtResPremises), Pair(Me.Label38, Me.txtResPO), Pair(Me.Label39, Me.txtResTaluka), Pair(Me.Label40, Me.txtResDist), Pair(Me.Label41, Me.txtResState), Pair(Me.Label42, Me.txtResPIN), Me.cmdResAddFill1)
+        Row(Me.Label44, Pair(Me.Label45, Me.txtOfficeName), Pair(Me.Label46, Me.txtOffFlat), Pair(Me.Label47, Me.txtOffPremises), Pair(Me.Label48, Me.txtOffPO), Pair(Me.Label49, Me.txtOffTaluka), Pair(Me.Label50, Me.txtOffDist), Pair(Me.Label51, Me.txtOffState), Pair(Me.Label52, Me.txtOffPIN), Me.cmdOffAddFill1)
+        Row(Pair(Me.Label53, Me.optCommAddr1, Me.optCommAddr2))
+        Row(Me.Label55, Pair(Me.Label56, Me.txtCountryCode), Pair(Me.Label57, Me.txtSTDCode), Pair(Me.Label58, Me.txtPhone), Pair(Me.Label59, Me.txtEmail))
+        Row(Me.Label61, Me.chkIndividual, Me.chkHUF, Me.chkCompany, Me.chkPartnershipFirm, Me.chkAOP, Me.chkTrusts, Me.chkBOI, Me.chkLocalAuthority, Me.chkAJP, Me.chkGovernment, Me.chkLtdPartnership)
+        Row(Pair(Me.Label60, Me.txtRegNo))
+        Row(Pair(Me.Label64, Me.txtAdharCardNumber), Pair(Me.Label144, Me.txtAadharId), Pair(Me.Label145, Me.txtAadharName))
+        Row(Me.Label63, Me.chkSalary, Me.chkCapitalGain, Me.chkBusiness, Me.chkOtherSource, Me.chkHouse, Me.chkNoIncone, Pair(Me.Label65, Me.cboBussCode))
+        Row(Me.Label66, Pair(Me.Label70, Me.chkRepPrefix1, Me.chkRepPrefix2, Me.chkRepPrefix3, Me.chkRepPrefix4), Pair(Me.Label67, Me.txtRepLastName), Pair(Me.Label68, Me.txtRepFirstName), Pair(Me.Label69, Me.txtRepMiddleName))
+        Row(Pair(Me.Label71, Me.txtRepFlat), Pair(Me.Label72, Me.txtRepPremises), Pair(Me.Label73, Me.txtRepPO), Pair(Me.Label74, Me.txtRepTaluka), Pair(Me.Label75, Me.txtRepDist), Pair(Me.Label76, Me.txtRepState), Pair(Me.Label77, Me.txtRepPIN), Me.cmdRepAddFill1)
+        Row(Me.Label79, Pair(Me.Label78, Me.cboProofIdentity), Pair(Me.Label80, Me.cboProofAddress), Pair(Me.Label81, Me.cboDOBProof))
+        Row(Me.Label82, Pair(Me.Label83, Me.txtName), Pair(Me.Label85, Me.txtCapacity), Pair(Me.Label86, Me.txtPlace), Pair(Me.Label87, Me.mskVerifyDate))
+        Row(Me.btnNew, Me.btnSave, Me.btnPreview, Me.btnPrint, Me.btnDeleteForm, Me.btnOnlineForm, Me.btnInstruction, Me.btnBlankForm, Me.btnAnnexureABC, Me.btnClose, Me.lblID, Me.lblAssesseeNo)
+        Row(Me.radA, Me.radB, Me.radC, Me.btnSaveAnnexure, Me.btnPreviewAnnexure, Me.btnPrintAnnexure, Me.btnCloseAnnexure)
+        Row(Me.Label90, Pair(Me.Label91, Me.txtAVerName), Pair(Me.Label92, Me.txtAVFather), Pair(Me.Label94, Me.txtAName), Pair(Me.Label95, Me.txtAFatherName), Pair(Me.Label96, Me.mskADOB), Pair(Me.Label97, Me.txtAResAddress), Pair(Me.Label98, Me.txtAOfficeAddress), Pair(Me.Label99, Me.txtAPreviousName))
+        Row(Me.Label100, Pair(Me.Label102, Me.txtAIssuerName), Pair(Me.Label103, Me.txtAIssuerDesignation), Pair(Me.Label104, Me.txtADepartment), Pair(Me.Label105, Me.txtAIDCardNo), Pair(Me.Label101, Me.txtAIssuerAddress), Pair(Me.Label106, Me.txtATelephone), Pair(Me.Label107, Me.txtAMobile), Pair(Me.Label109, Me.txtAPlace), Pair(Me.Label110, Me.mskADate))
+        Row(Me.Label111, Pair(Me.Label112, Me.txtBVerName), Pair(Me.Label113, Me.txtBVerFather), Pair(Me.Label114, Me.txtBSince), Pair(Me.Label116, Me.txtBCompanyAddress), Pair(Me.Label118, Me.txtBResAddress), Pair(Me.Label119, Me.txtBRegNo), Pair(Me.Label120, Me.txtBCompanyPAN))
+        Row(Me.Label121, Pair(Me.Label122, Me.txtBFullName), Pair(Me.Label123, Me.txtBDesignation), Pair(Me.Label124, Me.txtBPAN), Pair(Me.Label125, Me.txtBOfficeAddress), Pair(Me.Label126, Me.txtBTelephone), Pair(Me.Label127, Me.txtBMobile), Pair(Me.Label128, Me.txtBPlace), Pair(Me.Label129, Me.mskBDate))
+        Row(Me.Label130, Pair(Me.Label131, Me.txtCVerName), Pair(Me.Label132, Me.txtCVerFather), Pair(Me.Label133, Me.txtCAccountNo))
+        Row(Me.Label135, Pair(Me.Label136, Me.txtCName), Pair(Me.Label137, Me.txtCDesignation), Pair(Me.Label138, Me.txtCPAN), Pair(Me.Label139, Me.txtCOfficeAddress), Pair(Me.Label140, Me.txtCTelePhoneNo), Pair(Me.Label141, Me.txtCMobileNo), Pair(Me.Label142, Me.txtCPlace), Pair(Me.Label143, Me.mskCDate))
+        Row(Me.Label43, Me.Label54, Me.Label84, Me.Label108, Me.Label93, Me.Label11, Me.Label10, Me.Label9, Me.Label8, Me.Label17, Me.Label16, Me.Label24, Me.Label25, Me.Label134, Me.Label117, Me.Label115, Me.Label62, Me.Label89)
         Me.pnlLayout.Dock = System.Windows.Forms.DockStyle.Fill
         Me.pnlLayout.AutoScroll = True
         Me.pnlLayout.Name = "pnlLayout"
@@ -1245,5 +1088,18 @@ Partial Class frmForm49A
         Me.Text = "PAN Form 49A"
         Me.ResumeLayout(False)
     End Sub
+
+    ' One item of the form on a row of its own.
+    Private Sub Row(ParamArray items() As System.Windows.Forms.Control)
+        Me.pnlLayout.Controls.AddRange(items)
+        Me.pnlLayout.SetFlowBreak(items(items.Length - 1), True)
+    End Sub
+
+    ' A caption and its box (or its choices) side by side.
+    Private Function Pair(ParamArray items() As System.Windows.Forms.Control) As System.Windows.Forms.FlowLayoutPanel
+        Dim panel As New System.Windows.Forms.FlowLayoutPanel With {.AutoSize = True}
+        panel.Controls.AddRange(items)
+        Return panel
+    End Function
 
 End Class
