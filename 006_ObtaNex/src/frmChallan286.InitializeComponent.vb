@@ -1,5 +1,6 @@
 ' The form came without its layout code: the plainest layout with the controls its code uses,
-' one after another in a scrolling panel (tab pages stay empty; menu items stand outside any strip).
+' one after another in a scrolling panel, each caption right before its input in the order of the
+' printed challan.
 Partial Class frmChallan286
 
     Friend WithEvents pnlLayout As System.Windows.Forms.FlowLayoutPanel
@@ -98,6 +99,7 @@ Partial Class frmChallan286
         Me.Panel8.Name = "Panel8"
         Me.Label3.AutoSize = True
         Me.Label3.Name = "Label3"
+        Me.Label3.Text = "Saved Challans"
         Me.cboChallanList.Name = "cboChallanList"
         Me.btnClose.Text = "Close"
         Me.btnClose.Name = "btnClose"
@@ -121,8 +123,10 @@ Partial Class frmChallan286
         Me.txtLeft.Name = "txtLeft"
         Me.Label37.AutoSize = True
         Me.Label37.Name = "Label37"
+        Me.Label37.Text = "Top Margin (mm)"
         Me.Label36.AutoSize = True
         Me.Label36.Name = "Label36"
+        Me.Label36.Text = "Left Margin (mm)"
         Me.lblAssesseeNo.AutoSize = True
         Me.lblAssesseeNo.Name = "lblAssesseeNo"
         Me.lblChallanID.AutoSize = True
@@ -132,20 +136,26 @@ Partial Class frmChallan286
         Me.radOtherTaxes.Name = "radOtherTaxes"
         Me.Label5.AutoSize = True
         Me.Label5.Name = "Label5"
+        Me.Label5.Text = "Full Name"
         Me.Label4.AutoSize = True
         Me.Label4.Name = "Label4"
+        Me.Label4.Text = "Assessment Year"
         Me.Label2.AutoSize = True
         Me.Label2.Name = "Label2"
+        Me.Label2.Text = "Permanent Account No. (PAN)"
         Me.Panel3.Name = "Panel3"
         Me.txtEmail.Name = "txtEmail"
         Me.Label14.AutoSize = True
         Me.Label14.Name = "Label14"
+        Me.Label14.Text = "Email"
         Me.txtMobile.Name = "txtMobile"
         Me.Label13.AutoSize = True
         Me.Label13.Name = "Label13"
+        Me.Label13.Text = "Mobile No."
         Me.txtPhone.Name = "txtPhone"
         Me.Label12.AutoSize = True
         Me.Label12.Name = "Label12"
+        Me.Label12.Text = "Tel. No."
         Me.cboState.Name = "cboState"
         Me.txtPin.Name = "txtPin"
         Me.txtAddress5.Name = "txtAddress5"
@@ -155,15 +165,19 @@ Partial Class frmChallan286
         Me.txtAddress1.Name = "txtAddress1"
         Me.Label11.AutoSize = True
         Me.Label11.Name = "Label11"
+        Me.Label11.Text = "Area / Locality"
         Me.txtName.Name = "txtName"
         Me.cboAY.Name = "cboAY"
         Me.txtPAN.Name = "txtPAN"
         Me.Label10.AutoSize = True
         Me.Label10.Name = "Label10"
+        Me.Label10.Text = "Road / Street / Lane"
         Me.Label9.AutoSize = True
         Me.Label9.Name = "Label9"
+        Me.Label9.Text = "Name of Premises / Building"
         Me.Label8.AutoSize = True
         Me.Label8.Name = "Label8"
+        Me.Label8.Text = "Flat / Door / Block No."
         Me.Panel4.Name = "Panel4"
         Me.radOther.Text = "Other"
         Me.radOther.AutoSize = True
@@ -173,41 +187,53 @@ Partial Class frmChallan286
         Me.radCompany.Name = "radCompany"
         Me.Label6.AutoSize = True
         Me.Label6.Name = "Label6"
-        Me.chkPANBarCode.Text = "PANBarCode"
+        Me.Label6.Text = "Payment made by"
+        Me.chkPANBarCode.Text = "Hide PAN Barcode"
         Me.chkPANBarCode.AutoSize = True
         Me.chkPANBarCode.Name = "chkPANBarCode"
         Me.Panel5.Name = "Panel5"
         Me.Label26.AutoSize = True
         Me.Label26.Name = "Label26"
+        Me.Label26.Text = "Total"
         Me.Label24.AutoSize = True
         Me.Label24.Name = "Label24"
+        Me.Label24.Text = "Penalty"
         Me.Label21.AutoSize = True
         Me.Label21.Name = "Label21"
+        Me.Label21.Text = "Surcharge"
         Me.Label19.AutoSize = True
         Me.Label19.Name = "Label19"
+        Me.Label19.Text = "Income Tax"
         Me.txtTotal.Name = "txtTotal"
         Me.txtPenalty.Name = "txtPenalty"
         Me.txtSurcharge.Name = "txtSurcharge"
         Me.txtIncomeTax.Name = "txtIncomeTax"
         Me.Label18.AutoSize = True
         Me.Label18.Name = "Label18"
+        Me.Label18.Text = "PIN"
         Me.Label17.AutoSize = True
         Me.Label17.Name = "Label17"
+        Me.Label17.Text = "Town / City / District"
         Me.Panel7.Name = "Panel7"
         Me.txtChallanNo.Name = "txtChallanNo"
         Me.Label35.AutoSize = True
         Me.Label35.Name = "Label35"
+        Me.Label35.Text = "Challan Serial No."
         Me.mskPaymentDate.Name = "mskPaymentDate"
         Me.Label34.AutoSize = True
         Me.Label34.Name = "Label34"
+        Me.Label34.Text = "Date of Payment"
         Me.txtBSRCode.Name = "txtBSRCode"
         Me.Label33.AutoSize = True
         Me.Label33.Name = "Label33"
+        Me.Label33.Text = "BSR Code"
         Me.cboPaymentBank.Name = "cboPaymentBank"
         Me.Label32.AutoSize = True
         Me.Label32.Name = "Label32"
+        Me.Label32.Text = "Bank"
         Me.Label31.AutoSize = True
         Me.Label31.Name = "Label31"
+        Me.Label31.Text = "State"
         Me.Panel6.Name = "Panel6"
         Me.mskChallanDate.Name = "mskChallanDate"
         Me.mskChequeDate.Name = "mskChequeDate"
@@ -215,16 +241,21 @@ Partial Class frmChallan286
         Me.txtChequeNo.Name = "txtChequeNo"
         Me.Label30.AutoSize = True
         Me.Label30.Name = "Label30"
+        Me.Label30.Text = "Drawn on Bank"
         Me.Label29.AutoSize = True
         Me.Label29.Name = "Label29"
+        Me.Label29.Text = "Cheque / DD Date"
         Me.Label28.AutoSize = True
         Me.Label28.Name = "Label28"
+        Me.Label28.Text = "Cheque / DD No."
         Me.Label27.AutoSize = True
         Me.Label27.Name = "Label27"
+        Me.Label27.Text = "Challan Date"
         Me.btnEPaymentWeb.Text = "EPaymentWeb"
         Me.btnEPaymentWeb.Name = "btnEPaymentWeb"
         Me.Label7.AutoSize = True
         Me.Label7.Name = "Label7"
+        Me.Label7.Text = "Bank Branch"
         Me.txtPaymentBank.Name = "txtPaymentBank"
         Me.btnRefresh.Text = "Refresh"
         Me.btnRefresh.Name = "btnRefresh"
@@ -232,83 +263,10 @@ Partial Class frmChallan286
         Me.btnBankMaster.Name = "btnBankMaster"
         Me.btnEPaymentChrome.Text = "EPaymentChrome"
         Me.btnEPaymentChrome.Name = "btnEPaymentChrome"
-        Me.pnlLayout.Controls.Add(Me.Label3)
-        Me.pnlLayout.Controls.Add(Me.cboChallanList)
-        Me.pnlLayout.Controls.Add(Me.btnClose)
-        Me.pnlLayout.Controls.Add(Me.btnEPayment)
-        Me.pnlLayout.Controls.Add(Me.btnPrintCheque)
-        Me.pnlLayout.Controls.Add(Me.btnDelete)
-        Me.pnlLayout.Controls.Add(Me.btnPrint)
-        Me.pnlLayout.Controls.Add(Me.btnPreview)
-        Me.pnlLayout.Controls.Add(Me.btnSave)
-        Me.pnlLayout.Controls.Add(Me.btnNew)
-        Me.pnlLayout.Controls.Add(Me.txtTop)
-        Me.pnlLayout.Controls.Add(Me.txtLeft)
-        Me.pnlLayout.Controls.Add(Me.Label37)
-        Me.pnlLayout.Controls.Add(Me.Label36)
-        Me.pnlLayout.Controls.Add(Me.lblAssesseeNo)
-        Me.pnlLayout.Controls.Add(Me.lblChallanID)
-        Me.pnlLayout.Controls.Add(Me.radOtherTaxes)
-        Me.pnlLayout.Controls.Add(Me.Label5)
-        Me.pnlLayout.Controls.Add(Me.Label4)
-        Me.pnlLayout.Controls.Add(Me.Label2)
-        Me.pnlLayout.Controls.Add(Me.txtEmail)
-        Me.pnlLayout.Controls.Add(Me.Label14)
-        Me.pnlLayout.Controls.Add(Me.txtMobile)
-        Me.pnlLayout.Controls.Add(Me.Label13)
-        Me.pnlLayout.Controls.Add(Me.txtPhone)
-        Me.pnlLayout.Controls.Add(Me.Label12)
-        Me.pnlLayout.Controls.Add(Me.cboState)
-        Me.pnlLayout.Controls.Add(Me.txtPin)
-        Me.pnlLayout.Controls.Add(Me.txtAddress5)
-        Me.pnlLayout.Controls.Add(Me.txtAddress4)
-        Me.pnlLayout.Controls.Add(Me.txtAddress3)
-        Me.pnlLayout.Controls.Add(Me.txtAddress2)
-        Me.pnlLayout.Controls.Add(Me.txtAddress1)
-        Me.pnlLayout.Controls.Add(Me.Label11)
-        Me.pnlLayout.Controls.Add(Me.txtName)
-        Me.pnlLayout.Controls.Add(Me.cboAY)
-        Me.pnlLayout.Controls.Add(Me.txtPAN)
-        Me.pnlLayout.Controls.Add(Me.Label10)
-        Me.pnlLayout.Controls.Add(Me.Label9)
-        Me.pnlLayout.Controls.Add(Me.Label8)
-        Me.pnlLayout.Controls.Add(Me.radOther)
-        Me.pnlLayout.Controls.Add(Me.radCompany)
-        Me.pnlLayout.Controls.Add(Me.Label6)
-        Me.pnlLayout.Controls.Add(Me.chkPANBarCode)
-        Me.pnlLayout.Controls.Add(Me.Label26)
-        Me.pnlLayout.Controls.Add(Me.Label24)
-        Me.pnlLayout.Controls.Add(Me.Label21)
-        Me.pnlLayout.Controls.Add(Me.Label19)
-        Me.pnlLayout.Controls.Add(Me.txtTotal)
-        Me.pnlLayout.Controls.Add(Me.txtPenalty)
-        Me.pnlLayout.Controls.Add(Me.txtSurcharge)
-        Me.pnlLayout.Controls.Add(Me.txtIncomeTax)
-        Me.pnlLayout.Controls.Add(Me.Label18)
-        Me.pnlLayout.Controls.Add(Me.Label17)
-        Me.pnlLayout.Controls.Add(Me.txtChallanNo)
-        Me.pnlLayout.Controls.Add(Me.Label35)
-        Me.pnlLayout.Controls.Add(Me.mskPaymentDate)
-        Me.pnlLayout.Controls.Add(Me.Label34)
-        Me.pnlLayout.Controls.Add(Me.txtBSRCode)
-        Me.pnlLayout.Controls.Add(Me.Label33)
-        Me.pnlLayout.Controls.Add(Me.cboPaymentBank)
-        Me.pnlLayout.Controls.Add(Me.Label32)
-        Me.pnlLayout.Controls.Add(Me.Label31)
-        Me.pnlLayout.Controls.Add(Me.mskChallanDate)
-        Me.pnlLayout.Controls.Add(Me.mskChequeDate)
-        Me.pnlLayout.Controls.Add(Me.cboBankName)
-        Me.pnlLayout.Controls.Add(Me.txtChequeNo)
-        Me.pnlLayout.Controls.Add(Me.Label30)
-        Me.pnlLayout.Controls.Add(Me.Label29)
-        Me.pnlLayout.Controls.Add(Me.Label28)
-        Me.pnlLayout.Controls.Add(Me.Label27)
-        Me.pnlLayout.Controls.Add(Me.btnEPaymentWeb)
-        Me.pnlLayout.Controls.Add(Me.Label7)
-        Me.pnlLayout.Controls.Add(Me.txtPaymentBank)
-        Me.pnlLayout.Controls.Add(Me.btnRefresh)
-        Me.pnlLayout.Controls.Add(Me.btnBankMaster)
-        Me.pnlLayout.Controls.Add(Me.btnEPaymentChrome)
+        Me.pnlLayout.Controls.AddRange(New System.Windows.Forms.Control() {Pair(Me.Label2, Me.txtPAN), Pair(Me.Label4, Me.cboAY), Pair(Me.Label5, Me.txtName), Pair(Me.Label8, Me.txtAddress1), Pair(Me.Label9, Me.txtAddress2), Pair(Me.Label10, Me.txtAddress3), Pair(Me.Label11, Me.txtAddress4), Pair(Me.Label17, Me.txtAddress5), Pair(Me.Label18, Me.txtPin), Pair(Me.Label31, Me.cboState), Pair(Me.Label12, Me.txtPhone), Pair(Me.Label13, Me.txtMobile), Pair(Me.Label14, Me.txtEmail),
+            Pair(Me.Label6, Me.radCompany, Me.radOther), Me.radOtherTaxes, Pair(Me.Label19, Me.txtIncomeTax), Pair(Me.Label21, Me.txtSurcharge), Pair(Me.Label24, Me.txtPenalty), Pair(Me.Label26, Me.txtTotal),
+            Pair(Me.Label27, Me.mskChallanDate), Pair(Me.Label28, Me.txtChequeNo), Pair(Me.Label29, Me.mskChequeDate), Pair(Me.Label30, Me.cboBankName), Pair(Me.Label32, Me.cboPaymentBank), Pair(Me.Label7, Me.txtPaymentBank), Pair(Me.Label33, Me.txtBSRCode), Pair(Me.Label34, Me.mskPaymentDate), Pair(Me.Label35, Me.txtChallanNo), Pair(Me.Label3, Me.cboChallanList), Me.lblChallanID, Me.lblAssesseeNo,
+            Me.btnNew, Me.btnSave, Me.btnPreview, Me.btnPrint, Me.btnDelete, Me.btnPrintCheque, Me.btnEPayment, Me.btnEPaymentWeb, Me.btnEPaymentChrome, Me.btnBankMaster, Me.btnRefresh, Me.btnClose, Me.chkPANBarCode, Pair(Me.Label36, Me.txtLeft), Pair(Me.Label37, Me.txtTop)})
         Me.pnlLayout.Dock = System.Windows.Forms.DockStyle.Fill
         Me.pnlLayout.AutoScroll = True
         Me.pnlLayout.Name = "pnlLayout"
@@ -319,4 +277,10 @@ Partial Class frmChallan286
         Me.ResumeLayout(False)
     End Sub
 
+    ' A caption and the input(s) it names, kept together on one line of the layout panel.
+    Private Function Pair(ParamArray items() As System.Windows.Forms.Control) As System.Windows.Forms.FlowLayoutPanel
+        Dim panel As New System.Windows.Forms.FlowLayoutPanel With {.AutoSize = True}
+        panel.Controls.AddRange(items)
+        Return panel
+    End Function
 End Class
