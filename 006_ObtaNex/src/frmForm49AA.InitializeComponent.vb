@@ -1,5 +1,6 @@
 ' The form came without its layout code: the plainest layout with the controls its code uses,
-' one after another in a scrolling panel (tab pages stay empty; menu items stand outside any strip).
+' one after another in a scrolling panel, each caption right before its input in the order of the
+' printed form; inputs that came without a label get one (Caption).
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Class frmForm49AA
 
@@ -255,182 +256,225 @@ Partial Class frmForm49AA
         Me.txtRepPremises.Name = "txtRepPremises"
         Me.Label71.AutoSize = True
         Me.Label71.Name = "Label71"
+        Me.Label71.Text = "Representative: Flat / Room / Door / Block No."
         Me.Label72.AutoSize = True
         Me.Label72.Name = "Label72"
+        Me.Label72.Text = "Representative: Name of Premises / Building / Village"
         Me.Label73.AutoSize = True
         Me.Label73.Name = "Label73"
+        Me.Label73.Text = "Representative: Road / Street / Lane / Post Office"
         Me.Label74.AutoSize = True
         Me.Label74.Name = "Label74"
+        Me.Label74.Text = "Representative: Area / Locality / Taluka / Sub-Division"
         Me.txtRepDist.Name = "txtRepDist"
         Me.txtRepFlat.Name = "txtRepFlat"
         Me.Label75.AutoSize = True
         Me.Label75.Name = "Label75"
+        Me.Label75.Text = "Representative: Town / City / District"
         Me.Label76.AutoSize = True
         Me.Label76.Name = "Label76"
+        Me.Label76.Text = "Representative: State"
         Me.Label77.AutoSize = True
         Me.Label77.Name = "Label77"
+        Me.Label77.Text = "Representative: PIN Code"
         Me.txtRepMiddleName.Name = "txtRepMiddleName"
         Me.txtRepFirstName.Name = "txtRepFirstName"
         Me.txtRepLastName.Name = "txtRepLastName"
         Me.Label67.AutoSize = True
         Me.Label67.Name = "Label67"
+        Me.Label67.Text = "Representative's Last Name"
         Me.Label68.AutoSize = True
         Me.Label68.Name = "Label68"
+        Me.Label68.Text = "Representative's First Name"
         Me.Label69.AutoSize = True
         Me.Label69.Name = "Label69"
+        Me.Label69.Text = "Representative's Middle Name"
         Me.Label70.AutoSize = True
         Me.Label70.Name = "Label70"
+        Me.Label70.Text = "Office: Name of Premises / Building / Village"
         Me.Label65.AutoSize = True
         Me.Label65.Name = "Label65"
-        Me.chkRepPrefix4.Text = "RepPrefix4"
+        Me.Label65.Text = "Representative Assessee: Title"
+        Me.chkRepPrefix4.Text = "M/s"
         Me.chkRepPrefix4.AutoSize = True
         Me.chkRepPrefix4.Name = "chkRepPrefix4"
-        Me.chkRepPrefix3.Text = "RepPrefix3"
+        Me.chkRepPrefix3.Text = "Kumari"
         Me.chkRepPrefix3.AutoSize = True
         Me.chkRepPrefix3.Name = "chkRepPrefix3"
-        Me.chkRepPrefix2.Text = "RepPrefix2"
+        Me.chkRepPrefix2.Text = "Smt."
         Me.chkRepPrefix2.AutoSize = True
         Me.chkRepPrefix2.Name = "chkRepPrefix2"
-        Me.chkRepPrefix1.Text = "RepPrefix1"
+        Me.chkRepPrefix1.Text = "Shri"
         Me.chkRepPrefix1.AutoSize = True
         Me.chkRepPrefix1.Name = "chkRepPrefix1"
         Me.Label82.AutoSize = True
         Me.Label82.Name = "Label82"
+        Me.Label82.Text = "Office: Road / Street / Lane / Post Office"
         Me.Label80.AutoSize = True
         Me.Label80.Name = "Label80"
+        Me.Label80.Text = "Mandatory Certificates / Other Documents"
         Me.cboProofAddress.Name = "cboProofAddress"
         Me.cboProofIdentity.Name = "cboProofIdentity"
         Me.Label79.AutoSize = True
         Me.Label79.Name = "Label79"
+        Me.Label79.Text = "Proof of Address"
         Me.Label78.AutoSize = True
         Me.Label78.Name = "Label78"
+        Me.Label78.Text = "Proof of Identity"
         Me.txtMandatoryCertificates.Name = "txtMandatoryCertificates"
         Me.Label61.AutoSize = True
         Me.Label61.Name = "Label61"
+        Me.Label61.Text = "Residence: Country"
         Me.Label62.AutoSize = True
         Me.Label62.Name = "Label62"
+        Me.Label62.Text = "Name of Office"
         Me.Label66.AutoSize = True
         Me.Label66.Name = "Label66"
+        Me.Label66.Text = "Office: Flat / Room / Door / Block No."
         Me.Label81.AutoSize = True
         Me.Label81.Name = "Label81"
+        Me.Label81.Text = "Country of Citizenship (Foreigner)"
         Me.txtCountryofCitizenship.Name = "txtCountryofCitizenship"
         Me.Label85.AutoSize = True
         Me.Label85.Name = "Label85"
+        Me.Label85.Text = "Occupation"
         Me.cboOccupationDetails.Name = "cboOccupationDetails"
         Me.Label84.AutoSize = True
         Me.Label84.Name = "Label84"
+        Me.Label84.Text = "Citizenship Status"
         Me.cboCitizenshipStatus.Name = "cboCitizenshipStatus"
         Me.Label83.AutoSize = True
         Me.Label83.Name = "Label83"
+        Me.Label83.Text = "Marital Status"
         Me.cboMaritalStatus.Name = "cboMaritalStatus"
-        Me.chkFinancialIns.Text = "FinancialIns"
+        Me.chkFinancialIns.Text = "Financial Institution"
         Me.chkFinancialIns.AutoSize = True
         Me.chkFinancialIns.Name = "chkFinancialIns"
-        Me.chkNonGovOrg.Text = "NonGovOrg"
+        Me.chkNonGovOrg.Text = "Non Government Organization"
         Me.chkNonGovOrg.AutoSize = True
         Me.chkNonGovOrg.Name = "chkNonGovOrg"
-        Me.chkCharitableOrg.Text = "CharitableOrg"
+        Me.chkCharitableOrg.Text = "Charitable Organization"
         Me.chkCharitableOrg.AutoSize = True
         Me.chkCharitableOrg.Name = "chkCharitableOrg"
-        Me.chkBodyCorporate.Text = "BodyCorporate"
+        Me.chkBodyCorporate.Text = "Body Corporate"
         Me.chkBodyCorporate.AutoSize = True
         Me.chkBodyCorporate.Name = "chkBodyCorporate"
-        Me.chkPublicCompany.Text = "PublicCompany"
+        Me.chkPublicCompany.Text = "Public Company"
         Me.chkPublicCompany.AutoSize = True
         Me.chkPublicCompany.Name = "chkPublicCompany"
-        Me.chkPrivateCompany.Text = "PrivateCompany"
+        Me.chkPrivateCompany.Text = "Private Company"
         Me.chkPrivateCompany.AutoSize = True
         Me.chkPrivateCompany.Name = "chkPrivateCompany"
         Me.Label86.AutoSize = True
         Me.Label86.Name = "Label86"
-        Me.chkStockExchangeNo.Text = "StockExchangeNo"
+        Me.Label86.Text = "Non-Individual: Type of Entity"
+        Me.chkStockExchangeNo.Text = "No"
         Me.chkStockExchangeNo.AutoSize = True
         Me.chkStockExchangeNo.Name = "chkStockExchangeNo"
-        Me.chkStockExchangeYes.Text = "StockExchangeYes"
+        Me.chkStockExchangeYes.Text = "Yes"
         Me.chkStockExchangeYes.AutoSize = True
         Me.chkStockExchangeYes.Name = "chkStockExchangeYes"
         Me.Label89.AutoSize = True
         Me.Label89.Name = "Label89"
+        Me.Label89.Text = "Listed on a Stock Exchange?"
         Me.txtNetwoth.Name = "txtNetwoth"
         Me.txtGrossINR.Name = "txtGrossINR"
         Me.Label88.AutoSize = True
         Me.Label88.Name = "Label88"
+        Me.Label88.Text = "Net Worth (INR)"
         Me.Label87.AutoSize = True
         Me.Label87.Name = "Label87"
-        Me.chkControlNo.Text = "ControlNo"
+        Me.Label87.Text = "Gross Annual Income (INR)"
+        Me.chkControlNo.Text = "No"
         Me.chkControlNo.AutoSize = True
         Me.chkControlNo.Name = "chkControlNo"
-        Me.chkControlYes.Text = "ControlYes"
+        Me.chkControlYes.Text = "Yes"
         Me.chkControlYes.AutoSize = True
         Me.chkControlYes.Name = "chkControlYes"
         Me.Label92.AutoSize = True
         Me.Label92.Name = "Label92"
+        Me.Label92.Text = "Office: Area / Locality / Taluka / Sub-Division"
         Me.Label91.AutoSize = True
         Me.Label91.Name = "Label91"
+        Me.Label91.Text = "Controlled by Another Entity?"
         Me.txtStockExchange.Name = "txtStockExchange"
         Me.Label90.AutoSize = True
         Me.Label90.Name = "Label90"
-        Me.chkPawningNo.Text = "PawningNo"
+        Me.Label90.Text = "Name of Stock Exchange"
+        Me.chkPawningNo.Text = "No"
         Me.chkPawningNo.AutoSize = True
         Me.chkPawningNo.Name = "chkPawningNo"
-        Me.chkPawningYes.Text = "PawningYes"
+        Me.chkPawningYes.Text = "Yes"
         Me.chkPawningYes.AutoSize = True
         Me.chkPawningYes.Name = "chkPawningYes"
-        Me.chkGamingNo.Text = "GamingNo"
+        Me.chkGamingNo.Text = "No"
         Me.chkGamingNo.AutoSize = True
         Me.chkGamingNo.Name = "chkGamingNo"
-        Me.chkGamingYes.Text = "GamingYes"
+        Me.chkGamingYes.Text = "Yes"
         Me.chkGamingYes.AutoSize = True
         Me.chkGamingYes.Name = "chkGamingYes"
-        Me.chkForeignExchangeNo.Text = "ForeignExchangeNo"
+        Me.chkForeignExchangeNo.Text = "No"
         Me.chkForeignExchangeNo.AutoSize = True
         Me.chkForeignExchangeNo.Name = "chkForeignExchangeNo"
-        Me.chkForeignExchangeYes.Text = "ForeignExchangeYes"
+        Me.chkForeignExchangeYes.Text = "Yes"
         Me.chkForeignExchangeYes.AutoSize = True
         Me.chkForeignExchangeYes.Name = "chkForeignExchangeYes"
         Me.Label96.AutoSize = True
         Me.Label96.Name = "Label96"
+        Me.Label96.Text = "Money Lending / Pawning?"
         Me.Label95.AutoSize = True
         Me.Label95.Name = "Label95"
+        Me.Label95.Text = "Gaming / Gambling / Lottery / Casino Services?"
         Me.Label94.AutoSize = True
         Me.Label94.Name = "Label94"
+        Me.Label94.Text = "Foreign Exchange / Money Changer Services?"
         Me.Label93.AutoSize = True
         Me.Label93.Name = "Label93"
-        Me.chkPoliticalYes.Text = "PoliticalYes"
+        Me.Label93.Text = "Politically Exposed Person?"
+        Me.chkPoliticalYes.Text = "Yes"
         Me.chkPoliticalYes.AutoSize = True
         Me.chkPoliticalYes.Name = "chkPoliticalYes"
         Me.Label99.AutoSize = True
         Me.Label99.Name = "Label99"
+        Me.Label99.Text = "Taxpayer Identification Number (TIN)"
         Me.Label98.AutoSize = True
         Me.Label98.Name = "Label98"
+        Me.Label98.Text = "Office: Town / City / District"
         Me.Label97.AutoSize = True
         Me.Label97.Name = "Label97"
+        Me.Label97.Text = "Related to a Politically Exposed Person?"
         Me.txtTIN.Name = "txtTIN"
         Me.Label100.AutoSize = True
         Me.Label100.Name = "Label100"
-        Me.chkRelatedPoliticalNo.Text = "RelatedPoliticalNo"
+        Me.Label100.Text = "Office: State / Province"
+        Me.chkRelatedPoliticalNo.Text = "No"
         Me.chkRelatedPoliticalNo.AutoSize = True
         Me.chkRelatedPoliticalNo.Name = "chkRelatedPoliticalNo"
-        Me.chkRelatedPoliticalYes.Text = "RelatedPoliticalYes"
+        Me.chkRelatedPoliticalYes.Text = "Yes"
         Me.chkRelatedPoliticalYes.AutoSize = True
         Me.chkRelatedPoliticalYes.Name = "chkRelatedPoliticalYes"
-        Me.chkPoliticalNo.Text = "PoliticalNo"
+        Me.chkPoliticalNo.Text = "No"
         Me.chkPoliticalNo.AutoSize = True
         Me.chkPoliticalNo.Name = "chkPoliticalNo"
         Me.mskVerifyDate.Name = "mskVerifyDate"
         Me.Label101.AutoSize = True
         Me.Label101.Name = "Label101"
+        Me.Label101.Text = "Date"
         Me.txtPlace.Name = "txtPlace"
         Me.Label102.AutoSize = True
         Me.Label102.Name = "Label102"
+        Me.Label102.Text = "Place"
         Me.Label103.AutoSize = True
         Me.Label103.Name = "Label103"
+        Me.Label103.Text = "Capacity"
         Me.txtCapacity.Name = "txtCapacity"
         Me.txtName.Name = "txtName"
         Me.Label104.AutoSize = True
         Me.Label104.Name = "Label104"
+        Me.Label104.Text = "Verification: Name"
         Me.Label105.AutoSize = True
         Me.Label105.Name = "Label105"
+        Me.Label105.Text = "Office: ZIP Code"
         Me.lblID.AutoSize = True
         Me.lblID.Name = "lblID"
         Me.Panel2.Name = "Panel2"
@@ -440,10 +484,13 @@ Partial Class frmForm49AA
         Me.cmdOffAddFill1.Name = "cmdOffAddFill1"
         Me.Label2.AutoSize = True
         Me.Label2.Name = "Label2"
+        Me.Label2.Text = "Residence: Flat / Room / Door / Block No."
         Me.Label4.AutoSize = True
         Me.Label4.Name = "Label4"
+        Me.Label4.Text = "Residence: Name of Premises / Building / Village"
         Me.Label5.AutoSize = True
         Me.Label5.Name = "Label5"
+        Me.Label5.Text = "Residence: Road / Street / Lane / Post Office"
         Me.lblAssesseeNo.AutoSize = True
         Me.lblAssesseeNo.Name = "lblAssesseeNo"
         Me.btnNew.Text = "New"
@@ -467,8 +514,10 @@ Partial Class frmForm49AA
         Me.txtLeft.Name = "txtLeft"
         Me.Label106.AutoSize = True
         Me.Label106.Name = "Label106"
+        Me.Label106.Text = "Left Margin (mm)"
         Me.Label107.AutoSize = True
         Me.Label107.Name = "Label107"
+        Me.Label107.Text = "Top Margin (mm)"
         Me.txtRepPO.Name = "txtRepPO"
         Me.txtOffPO.Name = "txtOffPO"
         Me.txtResPO.Name = "txtResPO"
@@ -476,27 +525,36 @@ Partial Class frmForm49AA
         Me.txt1BankAddress.Name = "txt1BankAddress"
         Me.Label116.AutoSize = True
         Me.Label116.Name = "Label116"
+        Me.Label116.Text = "Bank Name and Address"
         Me.msk1Date.Name = "msk1Date"
         Me.Label115.AutoSize = True
         Me.Label115.Name = "Label115"
+        Me.Label115.Text = "Date"
         Me.txt1Place.Name = "txt1Place"
         Me.Label114.AutoSize = True
         Me.Label114.Name = "Label114"
+        Me.Label114.Text = "Place"
         Me.txt1Capacity.Name = "txt1Capacity"
         Me.Label113.AutoSize = True
         Me.Label113.Name = "Label113"
+        Me.Label113.Text = "Capacity"
         Me.Label112.AutoSize = True
         Me.Label112.Name = "Label112"
+        Me.Label112.Text = "Name of Certifying Authority"
         Me.txt1CertifyingName.Name = "txt1CertifyingName"
         Me.Label111.AutoSize = True
         Me.Label111.Name = "Label111"
+        Me.Label111.Text = "Annexure: Type of Document"
         Me.Label110.AutoSize = True
         Me.Label110.Name = "Label110"
+        Me.Label110.Text = "Telephone: Country Code"
         Me.txt1Type.Name = "txt1Type"
         Me.Label109.AutoSize = True
         Me.Label109.Name = "Label109"
+        Me.Label109.Text = "Address for Communication"
         Me.Label108.AutoSize = True
         Me.Label108.Name = "Label108"
+        Me.Label108.Text = "Office: Country"
         Me.btnCloseAnnexure.Text = "CloseAnnexure"
         Me.btnCloseAnnexure.Name = "btnCloseAnnexure"
         Me.btnPrintAnnexure.Text = "PrintAnnexure"
@@ -504,40 +562,49 @@ Partial Class frmForm49AA
         Me.cboPendingPAN.Name = "cboPendingPAN"
         Me.Label1.AutoSize = True
         Me.Label1.Name = "Label1"
+        Me.Label1.Text = "Saved Form 49AA"
         Me.txtAONo.Name = "txtAONo"
         Me.txtRangeCode.Name = "txtRangeCode"
         Me.txtAOType.Name = "txtAOType"
         Me.txtAreaCode.Name = "txtAreaCode"
         Me.Label11.AutoSize = True
         Me.Label11.Name = "Label11"
+        Me.Label11.Text = "AO No."
         Me.Label10.AutoSize = True
         Me.Label10.Name = "Label10"
+        Me.Label10.Text = "Range Code"
         Me.Label9.AutoSize = True
         Me.Label9.Name = "Label9"
+        Me.Label9.Text = "AO Type"
         Me.Label8.AutoSize = True
         Me.Label8.Name = "Label8"
+        Me.Label8.Text = "AO Code: Area Code"
         Me.Label7.AutoSize = True
         Me.Label7.Name = "Label7"
+        Me.Label7.Text = "Residence: Area / Locality / Taluka / Sub-Division"
         Me.Panel1.Name = "Panel1"
         Me.txtMiddleName.Name = "txtMiddleName"
         Me.txtFirstName.Name = "txtFirstName"
         Me.txtLastName.Name = "txtLastName"
         Me.Label17.AutoSize = True
         Me.Label17.Name = "Label17"
+        Me.Label17.Text = "Middle Name"
         Me.Label16.AutoSize = True
         Me.Label16.Name = "Label16"
+        Me.Label16.Text = "First Name"
         Me.Label15.AutoSize = True
         Me.Label15.Name = "Label15"
-        Me.chkPrefix4.Text = "Prefix4"
+        Me.Label15.Text = "Last Name / Surname"
+        Me.chkPrefix4.Text = "M/s"
         Me.chkPrefix4.AutoSize = True
         Me.chkPrefix4.Name = "chkPrefix4"
-        Me.chkPrefix3.Text = "Prefix3"
+        Me.chkPrefix3.Text = "Kumari"
         Me.chkPrefix3.AutoSize = True
         Me.chkPrefix3.Name = "chkPrefix3"
-        Me.chkPrefix2.Text = "Prefix2"
+        Me.chkPrefix2.Text = "Smt."
         Me.chkPrefix2.AutoSize = True
         Me.chkPrefix2.Name = "chkPrefix2"
-        Me.chkPrefix1.Text = "Prefix1"
+        Me.chkPrefix1.Text = "Shri"
         Me.chkPrefix1.AutoSize = True
         Me.chkPrefix1.Name = "chkPrefix1"
         Me.Check1.Text = "Check1"
@@ -545,28 +612,36 @@ Partial Class frmForm49AA
         Me.Check1.Name = "Check1"
         Me.Label14.AutoSize = True
         Me.Label14.Name = "Label14"
+        Me.Label14.Text = "Title"
         Me.Label13.AutoSize = True
         Me.Label13.Name = "Label13"
+        Me.Label13.Text = "Abbreviation of Name on PAN Card"
         Me.txtAbbreviation.Name = "txtAbbreviation"
         Me.Label18.AutoSize = True
         Me.Label18.Name = "Label18"
+        Me.Label18.Text = "Residence: Town / City / District"
         Me.txtOthMiddleName.Name = "txtOthMiddleName"
         Me.txtOthFirstName.Name = "txtOthFirstName"
         Me.txtOthLastName.Name = "txtOthLastName"
         Me.Label23.AutoSize = True
         Me.Label23.Name = "Label23"
+        Me.Label23.Text = "Other Last Name"
         Me.Label24.AutoSize = True
         Me.Label24.Name = "Label24"
+        Me.Label24.Text = "Other First Name"
         Me.Label25.AutoSize = True
         Me.Label25.Name = "Label25"
+        Me.Label25.Text = "Other Middle Name"
         Me.Label22.AutoSize = True
         Me.Label22.Name = "Label22"
+        Me.Label22.Text = "Other Name: Title"
         Me.Label21.AutoSize = True
         Me.Label21.Name = "Label21"
-        Me.chkOtherNameNo.Text = "OtherNameNo"
+        Me.Label21.Text = "Ever Known by Any Other Name?"
+        Me.chkOtherNameNo.Text = "No"
         Me.chkOtherNameNo.AutoSize = True
         Me.chkOtherNameNo.Name = "chkOtherNameNo"
-        Me.chkOtherNameYes.Text = "OtherNameYes"
+        Me.chkOtherNameYes.Text = "Yes"
         Me.chkOtherNameYes.AutoSize = True
         Me.chkOtherNameYes.Name = "chkOtherNameYes"
         Me.Check2.Text = "Check2"
@@ -574,28 +649,31 @@ Partial Class frmForm49AA
         Me.Check2.Name = "Check2"
         Me.Label20.AutoSize = True
         Me.Label20.Name = "Label20"
+        Me.Label20.Text = "Residence: ZIP Code"
         Me.Label19.AutoSize = True
         Me.Label19.Name = "Label19"
-        Me.chkOtherPrefix4.Text = "OtherPrefix4"
+        Me.Label19.Text = "Residence: State / Province"
+        Me.chkOtherPrefix4.Text = "M/s"
         Me.chkOtherPrefix4.AutoSize = True
         Me.chkOtherPrefix4.Name = "chkOtherPrefix4"
-        Me.chkOtherPrefix3.Text = "OtherPrefix3"
+        Me.chkOtherPrefix3.Text = "Kumari"
         Me.chkOtherPrefix3.AutoSize = True
         Me.chkOtherPrefix3.Name = "chkOtherPrefix3"
-        Me.chkOtherPrefix2.Text = "OtherPrefix2"
+        Me.chkOtherPrefix2.Text = "Smt."
         Me.chkOtherPrefix2.AutoSize = True
         Me.chkOtherPrefix2.Name = "chkOtherPrefix2"
-        Me.chkOtherPrefix1.Text = "OtherPrefix1"
+        Me.chkOtherPrefix1.Text = "Shri"
         Me.chkOtherPrefix1.AutoSize = True
         Me.chkOtherPrefix1.Name = "chkOtherPrefix1"
-        Me.chkMothersName.Text = "MothersName"
+        Me.chkMothersName.Text = "Mother's Name"
         Me.chkMothersName.AutoSize = True
         Me.chkMothersName.Name = "chkMothersName"
-        Me.chkFathersName.Text = "FathersName"
+        Me.chkFathersName.Text = "Father's Name"
         Me.chkFathersName.AutoSize = True
         Me.chkFathersName.Name = "chkFathersName"
         Me.Label34.AutoSize = True
         Me.Label34.Name = "Label34"
+        Me.Label34.Text = "Parent's Name to Print on PAN Card"
         Me.txtMotherMiddleName.Name = "txtMotherMiddleName"
         Me.txtMotherFirstName.Name = "txtMotherFirstName"
         Me.txtMotherLastName.Name = "txtMotherLastName"
@@ -604,27 +682,35 @@ Partial Class frmForm49AA
         Me.txtFatherLastName.Name = "txtFatherLastName"
         Me.Label31.AutoSize = True
         Me.Label31.Name = "Label31"
+        Me.Label31.Text = "Mother's Last Name"
         Me.Label32.AutoSize = True
         Me.Label32.Name = "Label32"
+        Me.Label32.Text = "Mother's First Name"
         Me.Label33.AutoSize = True
         Me.Label33.Name = "Label33"
+        Me.Label33.Text = "Mother's Middle Name"
         Me.Label30.AutoSize = True
         Me.Label30.Name = "Label30"
+        Me.Label30.Text = "Father's Middle Name"
         Me.Label29.AutoSize = True
         Me.Label29.Name = "Label29"
+        Me.Label29.Text = "Father's First Name"
         Me.Label28.AutoSize = True
         Me.Label28.Name = "Label28"
+        Me.Label28.Text = "Father's Last Name"
         Me.mskDOB.Name = "mskDOB"
         Me.Label27.AutoSize = True
         Me.Label27.Name = "Label27"
-        Me.chkSexFemale.Text = "SexFemale"
+        Me.Label27.Text = "Date of Birth / Incorporation"
+        Me.chkSexFemale.Text = "Female"
         Me.chkSexFemale.AutoSize = True
         Me.chkSexFemale.Name = "chkSexFemale"
-        Me.chkSexMale.Text = "SexMale"
+        Me.chkSexMale.Text = "Male"
         Me.chkSexMale.AutoSize = True
         Me.chkSexMale.Name = "chkSexMale"
         Me.Label26.AutoSize = True
         Me.Label26.Name = "Label26"
+        Me.Label26.Text = "Gender"
         Me.btnPreviewAnnexure.Text = "PreviewAnnexure"
         Me.btnPreviewAnnexure.Name = "btnPreviewAnnexure"
         Me.btnSaveAnnexure.Text = "SaveAnnexure"
@@ -646,34 +732,34 @@ Partial Class frmForm49AA
         Me.txtOffTaluka.Name = "txtOffTaluka"
         Me.txtOffPremises.Name = "txtOffPremises"
         Me.txtOffDist.Name = "txtOffDist"
-        Me.chkTrusts.Text = "Trusts"
+        Me.chkTrusts.Text = "Trust"
         Me.chkTrusts.AutoSize = True
         Me.chkTrusts.Name = "chkTrusts"
-        Me.chkAJP.Text = "AJP"
+        Me.chkAJP.Text = "Artificial Juridical Person"
         Me.chkAJP.AutoSize = True
         Me.chkAJP.Name = "chkAJP"
-        Me.chkLocalAuthority.Text = "LocalAuthority"
+        Me.chkLocalAuthority.Text = "Local Authority"
         Me.chkLocalAuthority.AutoSize = True
         Me.chkLocalAuthority.Name = "chkLocalAuthority"
-        Me.chkLtdPartnership.Text = "LtdPartnership"
+        Me.chkLtdPartnership.Text = "Limited Liability Partnership"
         Me.chkLtdPartnership.AutoSize = True
         Me.chkLtdPartnership.Name = "chkLtdPartnership"
         Me.chkGovernment.Text = "Government"
         Me.chkGovernment.AutoSize = True
         Me.chkGovernment.Name = "chkGovernment"
-        Me.chkBOI.Text = "BOI"
+        Me.chkBOI.Text = "Body of Individuals"
         Me.chkBOI.AutoSize = True
         Me.chkBOI.Name = "chkBOI"
-        Me.chkAOP.Text = "AOP"
+        Me.chkAOP.Text = "Association of Persons"
         Me.chkAOP.AutoSize = True
         Me.chkAOP.Name = "chkAOP"
-        Me.chkPartnershipFirm.Text = "PartnershipFirm"
+        Me.chkPartnershipFirm.Text = "Partnership Firm"
         Me.chkPartnershipFirm.AutoSize = True
         Me.chkPartnershipFirm.Name = "chkPartnershipFirm"
         Me.chkCompany.Text = "Company"
         Me.chkCompany.AutoSize = True
         Me.chkCompany.Name = "chkCompany"
-        Me.chkHUF.Text = "HUF"
+        Me.chkHUF.Text = "Hindu Undivided Family"
         Me.chkHUF.AutoSize = True
         Me.chkHUF.Name = "chkHUF"
         Me.chkIndividual.Text = "Individual"
@@ -683,270 +769,47 @@ Partial Class frmForm49AA
         Me.txtPhone.Name = "txtPhone"
         Me.txtSTDCode.Name = "txtSTDCode"
         Me.txtCountryCode.Name = "txtCountryCode"
-        Me.optCommAddr2.Text = "CommAddr2"
+        Me.optCommAddr2.Text = "Office"
         Me.optCommAddr2.AutoSize = True
         Me.optCommAddr2.Name = "optCommAddr2"
-        Me.optCommAddr1.Text = "CommAddr1"
+        Me.optCommAddr1.Text = "Residence"
         Me.optCommAddr1.AutoSize = True
         Me.optCommAddr1.Name = "optCommAddr1"
         Me.txtRegNo.Name = "txtRegNo"
         Me.txtISDCode.Name = "txtISDCode"
         Me.cboBussCode.Name = "cboBussCode"
-        Me.chkNoIncone.Text = "NoIncone"
+        Me.chkNoIncone.Text = "No Income"
         Me.chkNoIncone.AutoSize = True
         Me.chkNoIncone.Name = "chkNoIncone"
-        Me.chkOtherSource.Text = "OtherSource"
+        Me.chkOtherSource.Text = "Income from Other Sources"
         Me.chkOtherSource.AutoSize = True
         Me.chkOtherSource.Name = "chkOtherSource"
-        Me.chkCapitalGain.Text = "CapitalGain"
+        Me.chkCapitalGain.Text = "Capital Gains"
         Me.chkCapitalGain.AutoSize = True
         Me.chkCapitalGain.Name = "chkCapitalGain"
-        Me.chkHouse.Text = "House"
+        Me.chkHouse.Text = "Income from House Property"
         Me.chkHouse.AutoSize = True
         Me.chkHouse.Name = "chkHouse"
-        Me.chkBusiness.Text = "Business"
+        Me.chkBusiness.Text = "Income from Business / Profession"
         Me.chkBusiness.AutoSize = True
         Me.chkBusiness.Name = "chkBusiness"
         Me.chkSalary.Text = "Salary"
         Me.chkSalary.AutoSize = True
         Me.chkSalary.Name = "chkSalary"
-        Me.pnlLayout.Controls.Add(Me.txtRepPIN)
-        Me.pnlLayout.Controls.Add(Me.txtRepTaluka)
-        Me.pnlLayout.Controls.Add(Me.txtRepPremises)
-        Me.pnlLayout.Controls.Add(Me.Label71)
-        Me.pnlLayout.Controls.Add(Me.Label72)
-        Me.pnlLayout.Controls.Add(Me.Label73)
-        Me.pnlLayout.Controls.Add(Me.Label74)
-        Me.pnlLayout.Controls.Add(Me.txtRepDist)
-        Me.pnlLayout.Controls.Add(Me.txtRepFlat)
-        Me.pnlLayout.Controls.Add(Me.Label75)
-        Me.pnlLayout.Controls.Add(Me.Label76)
-        Me.pnlLayout.Controls.Add(Me.Label77)
-        Me.pnlLayout.Controls.Add(Me.txtRepMiddleName)
-        Me.pnlLayout.Controls.Add(Me.txtRepFirstName)
-        Me.pnlLayout.Controls.Add(Me.txtRepLastName)
-        Me.pnlLayout.Controls.Add(Me.Label67)
-        Me.pnlLayout.Controls.Add(Me.Label68)
-        Me.pnlLayout.Controls.Add(Me.Label69)
-        Me.pnlLayout.Controls.Add(Me.Label70)
-        Me.pnlLayout.Controls.Add(Me.Label65)
-        Me.pnlLayout.Controls.Add(Me.chkRepPrefix4)
-        Me.pnlLayout.Controls.Add(Me.chkRepPrefix3)
-        Me.pnlLayout.Controls.Add(Me.chkRepPrefix2)
-        Me.pnlLayout.Controls.Add(Me.chkRepPrefix1)
-        Me.pnlLayout.Controls.Add(Me.Label82)
-        Me.pnlLayout.Controls.Add(Me.Label80)
-        Me.pnlLayout.Controls.Add(Me.cboProofAddress)
-        Me.pnlLayout.Controls.Add(Me.cboProofIdentity)
-        Me.pnlLayout.Controls.Add(Me.Label79)
-        Me.pnlLayout.Controls.Add(Me.Label78)
-        Me.pnlLayout.Controls.Add(Me.txtMandatoryCertificates)
-        Me.pnlLayout.Controls.Add(Me.Label61)
-        Me.pnlLayout.Controls.Add(Me.Label62)
-        Me.pnlLayout.Controls.Add(Me.Label66)
-        Me.pnlLayout.Controls.Add(Me.Label81)
-        Me.pnlLayout.Controls.Add(Me.txtCountryofCitizenship)
-        Me.pnlLayout.Controls.Add(Me.Label85)
-        Me.pnlLayout.Controls.Add(Me.cboOccupationDetails)
-        Me.pnlLayout.Controls.Add(Me.Label84)
-        Me.pnlLayout.Controls.Add(Me.cboCitizenshipStatus)
-        Me.pnlLayout.Controls.Add(Me.Label83)
-        Me.pnlLayout.Controls.Add(Me.cboMaritalStatus)
-        Me.pnlLayout.Controls.Add(Me.chkFinancialIns)
-        Me.pnlLayout.Controls.Add(Me.chkNonGovOrg)
-        Me.pnlLayout.Controls.Add(Me.chkCharitableOrg)
-        Me.pnlLayout.Controls.Add(Me.chkBodyCorporate)
-        Me.pnlLayout.Controls.Add(Me.chkPublicCompany)
-        Me.pnlLayout.Controls.Add(Me.chkPrivateCompany)
-        Me.pnlLayout.Controls.Add(Me.Label86)
-        Me.pnlLayout.Controls.Add(Me.chkStockExchangeNo)
-        Me.pnlLayout.Controls.Add(Me.chkStockExchangeYes)
-        Me.pnlLayout.Controls.Add(Me.Label89)
-        Me.pnlLayout.Controls.Add(Me.txtNetwoth)
-        Me.pnlLayout.Controls.Add(Me.txtGrossINR)
-        Me.pnlLayout.Controls.Add(Me.Label88)
-        Me.pnlLayout.Controls.Add(Me.Label87)
-        Me.pnlLayout.Controls.Add(Me.chkControlNo)
-        Me.pnlLayout.Controls.Add(Me.chkControlYes)
-        Me.pnlLayout.Controls.Add(Me.Label92)
-        Me.pnlLayout.Controls.Add(Me.Label91)
-        Me.pnlLayout.Controls.Add(Me.txtStockExchange)
-        Me.pnlLayout.Controls.Add(Me.Label90)
-        Me.pnlLayout.Controls.Add(Me.chkPawningNo)
-        Me.pnlLayout.Controls.Add(Me.chkPawningYes)
-        Me.pnlLayout.Controls.Add(Me.chkGamingNo)
-        Me.pnlLayout.Controls.Add(Me.chkGamingYes)
-        Me.pnlLayout.Controls.Add(Me.chkForeignExchangeNo)
-        Me.pnlLayout.Controls.Add(Me.chkForeignExchangeYes)
-        Me.pnlLayout.Controls.Add(Me.Label96)
-        Me.pnlLayout.Controls.Add(Me.Label95)
-        Me.pnlLayout.Controls.Add(Me.Label94)
-        Me.pnlLayout.Controls.Add(Me.Label93)
-        Me.pnlLayout.Controls.Add(Me.chkPoliticalYes)
-        Me.pnlLayout.Controls.Add(Me.Label99)
-        Me.pnlLayout.Controls.Add(Me.Label98)
-        Me.pnlLayout.Controls.Add(Me.Label97)
-        Me.pnlLayout.Controls.Add(Me.txtTIN)
-        Me.pnlLayout.Controls.Add(Me.Label100)
-        Me.pnlLayout.Controls.Add(Me.chkRelatedPoliticalNo)
-        Me.pnlLayout.Controls.Add(Me.chkRelatedPoliticalYes)
-        Me.pnlLayout.Controls.Add(Me.chkPoliticalNo)
-        Me.pnlLayout.Controls.Add(Me.mskVerifyDate)
-        Me.pnlLayout.Controls.Add(Me.Label101)
-        Me.pnlLayout.Controls.Add(Me.txtPlace)
-        Me.pnlLayout.Controls.Add(Me.Label102)
-        Me.pnlLayout.Controls.Add(Me.Label103)
-        Me.pnlLayout.Controls.Add(Me.txtCapacity)
-        Me.pnlLayout.Controls.Add(Me.txtName)
-        Me.pnlLayout.Controls.Add(Me.Label104)
-        Me.pnlLayout.Controls.Add(Me.Label105)
-        Me.pnlLayout.Controls.Add(Me.lblID)
-        Me.pnlLayout.Controls.Add(Me.cmdResAddFill1)
-        Me.pnlLayout.Controls.Add(Me.cmdOffAddFill1)
-        Me.pnlLayout.Controls.Add(Me.Label2)
-        Me.pnlLayout.Controls.Add(Me.Label4)
-        Me.pnlLayout.Controls.Add(Me.Label5)
-        Me.pnlLayout.Controls.Add(Me.lblAssesseeNo)
-        Me.pnlLayout.Controls.Add(Me.btnNew)
-        Me.pnlLayout.Controls.Add(Me.btnSave)
-        Me.pnlLayout.Controls.Add(Me.btnPreview)
-        Me.pnlLayout.Controls.Add(Me.btnPrint)
-        Me.pnlLayout.Controls.Add(Me.btnDeleteForm)
-        Me.pnlLayout.Controls.Add(Me.btnAnnexureABC)
-        Me.pnlLayout.Controls.Add(Me.btnInstruction)
-        Me.pnlLayout.Controls.Add(Me.btnClose)
-        Me.pnlLayout.Controls.Add(Me.txtTop)
-        Me.pnlLayout.Controls.Add(Me.txtLeft)
-        Me.pnlLayout.Controls.Add(Me.Label106)
-        Me.pnlLayout.Controls.Add(Me.Label107)
-        Me.pnlLayout.Controls.Add(Me.txtRepPO)
-        Me.pnlLayout.Controls.Add(Me.txtOffPO)
-        Me.pnlLayout.Controls.Add(Me.txtResPO)
-        Me.pnlLayout.Controls.Add(Me.txt1BankAddress)
-        Me.pnlLayout.Controls.Add(Me.Label116)
-        Me.pnlLayout.Controls.Add(Me.msk1Date)
-        Me.pnlLayout.Controls.Add(Me.Label115)
-        Me.pnlLayout.Controls.Add(Me.txt1Place)
-        Me.pnlLayout.Controls.Add(Me.Label114)
-        Me.pnlLayout.Controls.Add(Me.txt1Capacity)
-        Me.pnlLayout.Controls.Add(Me.Label113)
-        Me.pnlLayout.Controls.Add(Me.Label112)
-        Me.pnlLayout.Controls.Add(Me.txt1CertifyingName)
-        Me.pnlLayout.Controls.Add(Me.Label111)
-        Me.pnlLayout.Controls.Add(Me.Label110)
-        Me.pnlLayout.Controls.Add(Me.txt1Type)
-        Me.pnlLayout.Controls.Add(Me.Label109)
-        Me.pnlLayout.Controls.Add(Me.Label108)
-        Me.pnlLayout.Controls.Add(Me.btnCloseAnnexure)
-        Me.pnlLayout.Controls.Add(Me.btnPrintAnnexure)
-        Me.pnlLayout.Controls.Add(Me.cboPendingPAN)
-        Me.pnlLayout.Controls.Add(Me.Label1)
-        Me.pnlLayout.Controls.Add(Me.txtAONo)
-        Me.pnlLayout.Controls.Add(Me.txtRangeCode)
-        Me.pnlLayout.Controls.Add(Me.txtAOType)
-        Me.pnlLayout.Controls.Add(Me.txtAreaCode)
-        Me.pnlLayout.Controls.Add(Me.Label11)
-        Me.pnlLayout.Controls.Add(Me.Label10)
-        Me.pnlLayout.Controls.Add(Me.Label9)
-        Me.pnlLayout.Controls.Add(Me.Label8)
-        Me.pnlLayout.Controls.Add(Me.Label7)
-        Me.pnlLayout.Controls.Add(Me.txtMiddleName)
-        Me.pnlLayout.Controls.Add(Me.txtFirstName)
-        Me.pnlLayout.Controls.Add(Me.txtLastName)
-        Me.pnlLayout.Controls.Add(Me.Label17)
-        Me.pnlLayout.Controls.Add(Me.Label16)
-        Me.pnlLayout.Controls.Add(Me.Label15)
-        Me.pnlLayout.Controls.Add(Me.chkPrefix4)
-        Me.pnlLayout.Controls.Add(Me.chkPrefix3)
-        Me.pnlLayout.Controls.Add(Me.chkPrefix2)
-        Me.pnlLayout.Controls.Add(Me.chkPrefix1)
-        Me.pnlLayout.Controls.Add(Me.Check1)
-        Me.pnlLayout.Controls.Add(Me.Label14)
-        Me.pnlLayout.Controls.Add(Me.Label13)
-        Me.pnlLayout.Controls.Add(Me.txtAbbreviation)
-        Me.pnlLayout.Controls.Add(Me.Label18)
-        Me.pnlLayout.Controls.Add(Me.txtOthMiddleName)
-        Me.pnlLayout.Controls.Add(Me.txtOthFirstName)
-        Me.pnlLayout.Controls.Add(Me.txtOthLastName)
-        Me.pnlLayout.Controls.Add(Me.Label23)
-        Me.pnlLayout.Controls.Add(Me.Label24)
-        Me.pnlLayout.Controls.Add(Me.Label25)
-        Me.pnlLayout.Controls.Add(Me.Label22)
-        Me.pnlLayout.Controls.Add(Me.Label21)
-        Me.pnlLayout.Controls.Add(Me.chkOtherNameNo)
-        Me.pnlLayout.Controls.Add(Me.chkOtherNameYes)
-        Me.pnlLayout.Controls.Add(Me.Check2)
-        Me.pnlLayout.Controls.Add(Me.Label20)
-        Me.pnlLayout.Controls.Add(Me.Label19)
-        Me.pnlLayout.Controls.Add(Me.chkOtherPrefix4)
-        Me.pnlLayout.Controls.Add(Me.chkOtherPrefix3)
-        Me.pnlLayout.Controls.Add(Me.chkOtherPrefix2)
-        Me.pnlLayout.Controls.Add(Me.chkOtherPrefix1)
-        Me.pnlLayout.Controls.Add(Me.chkMothersName)
-        Me.pnlLayout.Controls.Add(Me.chkFathersName)
-        Me.pnlLayout.Controls.Add(Me.Label34)
-        Me.pnlLayout.Controls.Add(Me.txtMotherMiddleName)
-        Me.pnlLayout.Controls.Add(Me.txtMotherFirstName)
-        Me.pnlLayout.Controls.Add(Me.txtMotherLastName)
-        Me.pnlLayout.Controls.Add(Me.txtFatherMiddleName)
-        Me.pnlLayout.Controls.Add(Me.txtFatherFirstName)
-        Me.pnlLayout.Controls.Add(Me.txtFatherLastName)
-        Me.pnlLayout.Controls.Add(Me.Label31)
-        Me.pnlLayout.Controls.Add(Me.Label32)
-        Me.pnlLayout.Controls.Add(Me.Label33)
-        Me.pnlLayout.Controls.Add(Me.Label30)
-        Me.pnlLayout.Controls.Add(Me.Label29)
-        Me.pnlLayout.Controls.Add(Me.Label28)
-        Me.pnlLayout.Controls.Add(Me.mskDOB)
-        Me.pnlLayout.Controls.Add(Me.Label27)
-        Me.pnlLayout.Controls.Add(Me.chkSexFemale)
-        Me.pnlLayout.Controls.Add(Me.chkSexMale)
-        Me.pnlLayout.Controls.Add(Me.Label26)
-        Me.pnlLayout.Controls.Add(Me.btnPreviewAnnexure)
-        Me.pnlLayout.Controls.Add(Me.btnSaveAnnexure)
-        Me.pnlLayout.Controls.Add(Me.cboCitizenshipCountry)
-        Me.pnlLayout.Controls.Add(Me.cboOfficeCountryName)
-        Me.pnlLayout.Controls.Add(Me.cboResCountryName)
-        Me.pnlLayout.Controls.Add(Me.cboRepState)
-        Me.pnlLayout.Controls.Add(Me.cboOffState)
-        Me.pnlLayout.Controls.Add(Me.cboResState)
-        Me.pnlLayout.Controls.Add(Me.txtOffFlat)
-        Me.pnlLayout.Controls.Add(Me.txtOfficeName)
-        Me.pnlLayout.Controls.Add(Me.txtResPIN)
-        Me.pnlLayout.Controls.Add(Me.txtResTaluka)
-        Me.pnlLayout.Controls.Add(Me.txtResPremises)
-        Me.pnlLayout.Controls.Add(Me.txtResFlat)
-        Me.pnlLayout.Controls.Add(Me.txtResDist)
-        Me.pnlLayout.Controls.Add(Me.txtOffPIN)
-        Me.pnlLayout.Controls.Add(Me.txtOffTaluka)
-        Me.pnlLayout.Controls.Add(Me.txtOffPremises)
-        Me.pnlLayout.Controls.Add(Me.txtOffDist)
-        Me.pnlLayout.Controls.Add(Me.chkTrusts)
-        Me.pnlLayout.Controls.Add(Me.chkAJP)
-        Me.pnlLayout.Controls.Add(Me.chkLocalAuthority)
-        Me.pnlLayout.Controls.Add(Me.chkLtdPartnership)
-        Me.pnlLayout.Controls.Add(Me.chkGovernment)
-        Me.pnlLayout.Controls.Add(Me.chkBOI)
-        Me.pnlLayout.Controls.Add(Me.chkAOP)
-        Me.pnlLayout.Controls.Add(Me.chkPartnershipFirm)
-        Me.pnlLayout.Controls.Add(Me.chkCompany)
-        Me.pnlLayout.Controls.Add(Me.chkHUF)
-        Me.pnlLayout.Controls.Add(Me.chkIndividual)
-        Me.pnlLayout.Controls.Add(Me.txtEmail)
-        Me.pnlLayout.Controls.Add(Me.txtPhone)
-        Me.pnlLayout.Controls.Add(Me.txtSTDCode)
-        Me.pnlLayout.Controls.Add(Me.txtCountryCode)
-        Me.pnlLayout.Controls.Add(Me.optCommAddr2)
-        Me.pnlLayout.Controls.Add(Me.optCommAddr1)
-        Me.pnlLayout.Controls.Add(Me.txtRegNo)
-        Me.pnlLayout.Controls.Add(Me.txtISDCode)
-        Me.pnlLayout.Controls.Add(Me.cboBussCode)
-        Me.pnlLayout.Controls.Add(Me.chkNoIncone)
-        Me.pnlLayout.Controls.Add(Me.chkOtherSource)
-        Me.pnlLayout.Controls.Add(Me.chkCapitalGain)
-        Me.pnlLayout.Controls.Add(Me.chkHouse)
-        Me.pnlLayout.Controls.Add(Me.chkBusiness)
-        Me.pnlLayout.Controls.Add(Me.chkSalary)
+        Me.pnlLayout.Controls.AddRange(New System.Windows.Forms.Control() {Pair(Me.Label1, Me.cboPendingPAN),
+            Pair(Me.Label8, Me.txtAreaCode), Pair(Me.Label9, Me.txtAOType), Pair(Me.Label10, Me.txtRangeCode), Pair(Me.Label11, Me.txtAONo),
+            Pair(Me.Label14, Me.chkPrefix1, Me.chkPrefix2, Me.chkPrefix3, Me.chkPrefix4), Pair(Me.Label15, Me.txtLastName), Pair(Me.Label16, Me.txtFirstName), Pair(Me.Label17, Me.txtMiddleName), Me.Check1, Pair(Me.Label13, Me.txtAbbreviation), Pair(Me.Label21, Me.chkOtherNameYes, Me.chkOtherNameNo), Me.Check2, Pair(Me.Label22, Me.chkOtherPrefix1, Me.chkOtherPrefix2, Me.chkOtherPrefix3, Me.chkOtherPrefix4), Pair(Me.Label23, Me.txtOthLastName), Pair(Me.Label24, Me.txtOthFirstName), Pair(Me.Label25, Me.txtOthMiddleName),
+            Pair(Me.Label26, Me.chkSexMale, Me.chkSexFemale), Pair(Me.Label27, Me.mskDOB), Pair(Me.Label28, Me.txtFatherLastName), Pair(Me.Label29, Me.txtFatherFirstName), Pair(Me.Label30, Me.txtFatherMiddleName), Pair(Me.Label31, Me.txtMotherLastName), Pair(Me.Label32, Me.txtMotherFirstName), Pair(Me.Label33, Me.txtMotherMiddleName), Pair(Me.Label34, Me.chkFathersName, Me.chkMothersName),
+            Me.cmdResAddFill1, Pair(Me.Label2, Me.txtResFlat), Pair(Me.Label4, Me.txtResPremises), Pair(Me.Label5, Me.txtResPO), Pair(Me.Label7, Me.txtResTaluka), Pair(Me.Label18, Me.txtResDist), Pair(Me.Label19, Me.cboResState), Pair(Me.Label20, Me.txtResPIN), Pair(Me.Label61, Me.cboResCountryName),
+            Me.cmdOffAddFill1, Pair(Me.Label62, Me.txtOfficeName), Pair(Me.Label66, Me.txtOffFlat), Pair(Me.Label70, Me.txtOffPremises), Pair(Me.Label82, Me.txtOffPO), Pair(Me.Label92, Me.txtOffTaluka), Pair(Me.Label98, Me.txtOffDist), Pair(Me.Label100, Me.cboOffState), Pair(Me.Label105, Me.txtOffPIN), Pair(Me.Label108, Me.cboOfficeCountryName),
+            Pair(Me.Label109, Me.optCommAddr1, Me.optCommAddr2), Pair(Me.Label110, Me.txtCountryCode), Pair(Caption("Area / STD Code"), Me.txtSTDCode), Pair(Caption("Telephone Number"), Me.txtPhone), Pair(Caption("Email ID"), Me.txtEmail),
+            Pair(Caption("Status of Applicant"), Me.chkIndividual, Me.chkHUF, Me.chkCompany, Me.chkPartnershipFirm, Me.chkAOP, Me.chkTrusts, Me.chkBOI, Me.chkLocalAuthority, Me.chkAJP, Me.chkLtdPartnership, Me.chkGovernment), Pair(Caption("Registration Number"), Me.txtRegNo), Pair(Caption("Country of Citizenship"), Me.cboCitizenshipCountry), Pair(Caption("ISD Code"), Me.txtISDCode), Pair(Caption("Source of Income"), Me.chkSalary, Me.chkBusiness, Me.chkHouse, Me.chkCapitalGain, Me.chkOtherSource, Me.chkNoIncone), Pair(Caption("Business / Profession Code"), Me.cboBussCode),
+            Pair(Me.Label65, Me.chkRepPrefix1, Me.chkRepPrefix2, Me.chkRepPrefix3, Me.chkRepPrefix4), Pair(Me.Label67, Me.txtRepLastName), Pair(Me.Label68, Me.txtRepFirstName), Pair(Me.Label69, Me.txtRepMiddleName), Pair(Me.Label71, Me.txtRepFlat), Pair(Me.Label72, Me.txtRepPremises), Pair(Me.Label73, Me.txtRepPO), Pair(Me.Label74, Me.txtRepTaluka), Pair(Me.Label75, Me.txtRepDist), Pair(Me.Label76, Me.cboRepState), Pair(Me.Label77, Me.txtRepPIN),
+            Pair(Me.Label78, Me.cboProofIdentity), Pair(Me.Label79, Me.cboProofAddress), Pair(Me.Label80, Me.txtMandatoryCertificates), Pair(Me.Label83, Me.cboMaritalStatus), Pair(Me.Label84, Me.cboCitizenshipStatus), Pair(Me.Label81, Me.txtCountryofCitizenship), Pair(Me.Label85, Me.cboOccupationDetails),
+            Pair(Me.Label86, Me.chkPrivateCompany, Me.chkPublicCompany, Me.chkBodyCorporate, Me.chkCharitableOrg, Me.chkNonGovOrg, Me.chkFinancialIns), Pair(Me.Label89, Me.chkStockExchangeYes, Me.chkStockExchangeNo), Pair(Me.Label90, Me.txtStockExchange), Pair(Me.Label87, Me.txtGrossINR), Pair(Me.Label88, Me.txtNetwoth), Pair(Me.Label91, Me.chkControlYes, Me.chkControlNo), Pair(Me.Label94, Me.chkForeignExchangeYes, Me.chkForeignExchangeNo), Pair(Me.Label95, Me.chkGamingYes, Me.chkGamingNo), Pair(Me.Label96, Me.chkPawningYes, Me.chkPawningNo), Pair(Me.Label93, Me.chkPoliticalYes, Me.chkPoliticalNo), Pair(Me.Label97, Me.chkRelatedPoliticalYes, Me.chkRelatedPoliticalNo), Pair(Me.Label99, Me.txtTIN),
+            Pair(Me.Label104, Me.txtName), Pair(Me.Label103, Me.txtCapacity), Pair(Me.Label102, Me.txtPlace), Pair(Me.Label101, Me.mskVerifyDate), Me.lblID, Me.lblAssesseeNo,
+            Me.btnNew, Me.btnSave, Me.btnPreview, Me.btnPrint, Me.btnDeleteForm, Me.btnAnnexureABC, Me.btnInstruction, Me.btnClose, Pair(Me.Label106, Me.txtLeft), Pair(Me.Label107, Me.txtTop),
+            Pair(Me.Label111, Me.txt1Type), Pair(Me.Label112, Me.txt1CertifyingName), Pair(Me.Label113, Me.txt1Capacity), Pair(Me.Label114, Me.txt1Place), Pair(Me.Label115, Me.msk1Date), Pair(Me.Label116, Me.txt1BankAddress), Me.btnSaveAnnexure, Me.btnPreviewAnnexure, Me.btnPrintAnnexure, Me.btnCloseAnnexure})
         Me.pnlLayout.Dock = System.Windows.Forms.DockStyle.Fill
         Me.pnlLayout.AutoScroll = True
         Me.pnlLayout.Name = "pnlLayout"
@@ -957,4 +820,15 @@ Partial Class frmForm49AA
         Me.ResumeLayout(False)
     End Sub
 
+    ' A caption and the input(s) it names, kept together in the layout panel (a long row of ticks
+    ' wraps within the form's width).
+    Private Function Pair(ParamArray items() As System.Windows.Forms.Control) As System.Windows.Forms.FlowLayoutPanel
+        Dim panel As New System.Windows.Forms.FlowLayoutPanel With {.AutoSize = True, .MaximumSize = New System.Drawing.Size(960, 0)}
+        panel.Controls.AddRange(items)
+        Return panel
+    End Function
+
+    Private Function Caption(text As String) As System.Windows.Forms.Label
+        Return New System.Windows.Forms.Label With {.Text = text, .AutoSize = True}
+    End Function
 End Class

@@ -40,6 +40,21 @@ Public Class PanTanTests
         Assert.True(Sql("Select AssesseeNo from TDS_Form49A where AssesseeNo=" & no & " and CardName='FIRST APPLICANT'") IsNot Nothing, String.Join(" | ", Ui.Messages))
         CloseForm("frmForm49A")
     End Sub
+
+    ' 49AA saves a ticked answer as its box's caption; the load reads "Yes" back as Yes.
+    <Fact>
+    Public Sub Form49AA_TickedYes_IsSavedAsYes()
+        Dim f = OpenByMenu("PANForm49AAToolStripMenuItem_Click", "frmForm49AA")
+        Dim name = "YES " & (DateTime.Now.Ticks Mod 100000).ToString()
+        Ui.Run(Sub()
+                   Press(f, "btnNew")
+                   SetText(f, "txtAbbreviation", name)
+                   Field(Of CheckBox)(f, "chkControlYes").Checked = True
+                   Press(f, "btnSave")
+               End Sub)
+        Assert.Equal("Yes", CStr(Sql("Select Control from TDS_Form49AA where CardName='" & name & "'")).Trim())
+        CloseForm("frmForm49AA")
+    End Sub
 End Class
 
 ' The PAN applications keep a name for the card: without one nothing is saved.
