@@ -733,7 +733,7 @@ Partial Public Class frmITR1
 
         ' The cell's Value is compared with True, so only a checked cell places the image. Blank
         ' or unchecked cells skip it.
-        If sprBA_Sheet1.Cells(0, 6).Value = True Then
+        If sprBA_Sheet1.Cells(0, 7).Value = True Then
 
             Bank_Cb.SetFontAndSize(Bank_Font, 60)
             ' SetAbsolutePosition is measured in page units from the lower-left corner, the same
@@ -801,7 +801,7 @@ Partial Public Class frmITR1
         Bank_Cb.ShowTextAligned(3, sFData, 1330, 1405, 0.0!)
 
         ' Same check as the first account, placed 75 units lower.
-        If sprBA_Sheet1.Cells(1, 6).Value = True Then
+        If sprBA_Sheet1.Cells(1, 7).Value = True Then
             Bank_Cb.SetFontAndSize(Bank_Font, 60)
             img.SetAbsolutePosition(1730, 1400)
             Bank_Cb.AddImage(img)

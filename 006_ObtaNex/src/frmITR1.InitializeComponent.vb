@@ -437,6 +437,8 @@ Partial Class frmITR1
         Dim PaymentCellType As New FarPoint.Win.Spread.CellType.ComboBoxCellType()
         PaymentCellType.Items = New String() {"Adv. Tax", "SA Tax"}
         Me.sprIT_Sheet1.Columns.Get(1).CellType = PaymentCellType
+        Me.sprIT_Sheet1.Columns.Get(2).CellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        Me.sprIT_Sheet1.Columns.Get(4).CellType = New FarPoint.Win.Spread.CellType.TextCellType()
         Me.Label116.AutoSize = True
         Me.Label116.Name = "Label116"
         Me.sprBA.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprBA_Sheet1})

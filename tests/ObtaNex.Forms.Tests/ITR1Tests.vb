@@ -1,5 +1,6 @@
 ' Job 6 (ITR-1): the return from its menu item (AY 2016-17) for an individual assessee: filled and
-' previewed as a PDF written on the blank form, every page it writes merged.
+' previewed as a PDF written on the blank form, every page it writes merged; from the AY 2015-16
+' item, the refund tick is printed for the one bank account whose Refund box is ticked.
 Public Class ITR1Tests
     <Fact>
     Public Sub Return_IsPreviewedAsPdf()
@@ -22,12 +23,24 @@ Public Class ITR1Tests
         End Using
         Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error"))
         CloseForm("frmITR1")
+        f = OpenByMenu("ITR1ToolStripMenuItem_Click", "frmITR1")
+        pdf = pdf.Replace("2016", "2015")
+        File.Delete(pdf)
+        Ui.Run(Sub()
+                   Dim ba = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprBA_Sheet1")
+                   ba.Cells(0, 1).Text = "SBIN0001234" : ba.Cells(0, 6).Text = "SB" : ba.Cells(0, 7).Value = True : ba.Cells(1, 1).Text = "HDFC0001234" : ba.Cells(1, 6).Text = "SB"
+                   Click(f, "btnPreview_Click")
+               End Sub)
+        Using doc = UglyToad.PdfPig.PdfDocument.Open(pdf)
+            Assert.Single(doc.GetPage(2).GetImages())
+        End Using
+        CloseForm("frmITR1")
     End Sub
 End Class
 
 ' Job 6 (ITR-1): a bank account (IFSC code, bank and account number in their columns), the salary TDS
-' schedule (each employer's TAN in its column), two taxes-paid and two TCS rows are kept by Save and
-' come back when the return is opened again.
+' schedule (each employer's TAN in its column), two taxes-paid rows (BSR code and challan number with
+' their leading zeros) and two TCS rows are kept by Save and come back when the return is opened again.
 Public Class ITR1ScheduleTests
     <Fact>
     Public Sub Schedules_AreKept()
@@ -40,7 +53,7 @@ Public Class ITR1ScheduleTests
                    Dim it = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprIT_Sheet1")
                    Dim tcs = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprTCS_Sheet1")
                    For r = 0 To 1
-                       it.Cells(r, 1).Text = "Adv. Tax" : it.Cells(r, 2).Text = "639000" & r : it.Cells(r, 3).Text = "15/06/2016" : it.Cells(r, 4).Text = "1234" & r : it.Cells(r, 5).Value = 1000 + r
+                       it.Cells(r, 1).Text = "Adv. Tax" : it.Cells(r, 2).Text = "000234" & r : it.Cells(r, 3).Text = "15/06/2016" : it.Cells(r, 4).Text = "0012" & r : it.Cells(r, 5).Value = 1000 + r
                        tcs.Cells(r, 1).Text = "PNET1111" & r & "B" : tcs.Cells(r, 2).Text = "Collector " & r : tcs.Cells(r, 3).Value = 700 : tcs.Cells(r, 4).Value = 600 + r : tcs.Cells(r, 5).Value = 100
                    Next
                    Dim ba = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprBA_Sheet1")
@@ -57,7 +70,7 @@ Public Class ITR1ScheduleTests
                    Assert.Equal("9300", Field(Of Control)(f, "txtTotalTDS1").Text)
                    Dim it = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprIT_Sheet1")
                    Dim tcs = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprTCS_Sheet1")
-                   Assert.Equal({"6390000", "6390001", "PNET11110B", "Collector 1"}, {it.Cells(0, 2).Text, it.Cells(1, 2).Text, tcs.Cells(0, 1).Text, tcs.Cells(1, 2).Text})
+                   Assert.Equal({"0002340", "00121", "PNET11110B", "Collector 1"}, {it.Cells(0, 2).Text, it.Cells(1, 4).Text, tcs.Cells(0, 1).Text, tcs.Cells(1, 2).Text})
                    Assert.Equal({"2001", "1201"}, {Field(Of Control)(f, "txtAdvTotal").Text, Field(Of Control)(f, "txtTotalTCS").Text})
                End Sub)
         Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error"))
