@@ -1,5 +1,6 @@
-' The form came without its layout code: the plainest layout with the controls its code uses,
-' one after another in a scrolling panel (tab pages stay empty; menu items stand outside any strip).
+' The form came without its layout code: the plainest layout with the controls its code uses, in a
+' scrolling panel, each caption beside its box (over its grid) in the order of the printed return
+' (menu items stand outside any strip).
 Partial Class frmITR1
 
     Friend WithEvents pnlLayout As System.Windows.Forms.FlowLayoutPanel
@@ -283,36 +284,45 @@ Partial Class frmITR1
         Me.SuspendLayout()
         Me.Label25.AutoSize = True
         Me.Label25.Name = "Label25"
+        Me.Label25.Text = "Governed by Portuguese Civil Code (section 5A)"
         Me.Label36.AutoSize = True
         Me.Label36.Name = "Label36"
         Me.txtAadhaar.Name = "txtAadhaar"
         Me.Label35.AutoSize = True
         Me.Label35.Name = "Label35"
+        Me.Label35.Text = "Aadhaar Number"
         Me.cboAadhaar.Name = "cboAadhaar"
         Me.Label34.AutoSize = True
         Me.Label34.Name = "Label34"
+        Me.Label34.Text = "Aadhaar Number Available"
         Me.grpNotice.Name = "grpNotice"
         Me.mskNoticeDate.Name = "mskNoticeDate"
         Me.Label33.AutoSize = True
         Me.Label33.Name = "Label33"
+        Me.Label33.Text = "If in response to a notice: Date of Notice"
         Me.grpRevised.Name = "grpRevised"
         Me.mskDateOfOriginalReturn.Name = "mskDateOfOriginalReturn"
         Me.Label32.AutoSize = True
         Me.Label32.Name = "Label32"
+        Me.Label32.Text = "Date of Filing of Original Return"
         Me.txtOriginalReceiptNo.Name = "txtOriginalReceiptNo"
         Me.Label31.AutoSize = True
         Me.Label31.Name = "Label31"
+        Me.Label31.Text = "If revised: Receipt No. of Original Return"
         Me.txtTaxAfterRebate.Name = "txtTaxAfterRebate"
         Me.Label75.AutoSize = True
         Me.Label75.Name = "Label75"
+        Me.Label75.Text = "Tax Payable after Rebate"
         Me.Label74.AutoSize = True
         Me.Label74.Name = "Label74"
         Me.txtRebate87A.Name = "txtRebate87A"
         Me.Label73.AutoSize = True
         Me.Label73.Name = "Label73"
+        Me.Label73.Text = "Rebate u/s 87A"
         Me.txtTaxPayableOnTotalIncome.Name = "txtTaxPayableOnTotalIncome"
         Me.Label72.AutoSize = True
         Me.Label72.Name = "Label72"
+        Me.Label72.Text = "Tax Payable on Total Income"
         Me.Label71.AutoSize = True
         Me.Label71.Name = "Label71"
         Me.Label70.AutoSize = True
@@ -320,70 +330,87 @@ Partial Class frmITR1
         Me.txtTaxableIncome.Name = "txtTaxableIncome"
         Me.Label69.AutoSize = True
         Me.Label69.Name = "Label69"
+        Me.Label69.Text = "Total Income"
         Me.Label68.AutoSize = True
         Me.Label68.Name = "Label68"
         Me.txtTotalDeduction.Name = "txtTotalDeduction"
         Me.Label66.AutoSize = True
         Me.Label66.Name = "Label66"
+        Me.Label66.Text = "Total Deductions"
         Me.Label65.AutoSize = True
         Me.Label65.Name = "Label65"
         Me.txtNoOfBankAccount.Name = "txtNoOfBankAccount"
         Me.Label106.AutoSize = True
         Me.Label106.Name = "Label106"
+        Me.Label106.Text = "Number of Savings and Current Bank Accounts"
         Me.Label105.AutoSize = True
         Me.Label105.Name = "Label105"
         Me.txtExemptIncome.Name = "txtExemptIncome"
         Me.Label104.AutoSize = True
         Me.Label104.Name = "Label104"
+        Me.Label104.Text = "Total Exempt Income"
         Me.Label103.AutoSize = True
         Me.Label103.Name = "Label103"
         Me.txtRefund.Name = "txtRefund"
         Me.Label98.AutoSize = True
         Me.Label98.Name = "Label98"
+        Me.Label98.Text = "Refund"
         Me.Label97.AutoSize = True
         Me.Label97.Name = "Label97"
         Me.txtTotalPayable.Name = "txtTotalPayable"
         Me.Label96.AutoSize = True
         Me.Label96.Name = "Label96"
+        Me.Label96.Text = "Amount Payable"
         Me.Label95.AutoSize = True
         Me.Label95.Name = "Label95"
         Me.txtTotalTaxesPaid.Name = "txtTotalTaxesPaid"
         Me.Label94.AutoSize = True
         Me.Label94.Name = "Label94"
+        Me.Label94.Text = "Total Taxes Paid"
         Me.Label93.AutoSize = True
         Me.Label93.Name = "Label93"
         Me.txtTotalTDSClaimed.Name = "txtTotalTDSClaimed"
         Me.Label92.AutoSize = True
         Me.Label92.Name = "Label92"
+        Me.Label92.Text = "Total TDS Claimed"
         Me.txtTotalSATax.Name = "txtTotalSATax"
         Me.Label91.AutoSize = True
         Me.Label91.Name = "Label91"
+        Me.Label91.Text = "Total Self-Assessment Tax Paid"
         Me.txtTotalAdvTax.Name = "txtTotalAdvTax"
         Me.Label90.AutoSize = True
         Me.Label90.Name = "Label90"
+        Me.Label90.Text = "Total Advance Tax Paid"
         Me.txtTotalTaxAndInterest.Name = "txtTotalTaxAndInterest"
         Me.Label89.AutoSize = True
         Me.Label89.Name = "Label89"
+        Me.Label89.Text = "Total Tax and Interest"
         Me.Label88.AutoSize = True
         Me.Label88.Name = "Label88"
         Me.txt234C.Name = "txt234C"
         Me.Label87.AutoSize = True
         Me.Label87.Name = "Label87"
+        Me.Label87.Text = "Interest u/s 234C"
         Me.txt234B.Name = "txt234B"
         Me.Label86.AutoSize = True
         Me.Label86.Name = "Label86"
+        Me.Label86.Text = "Interest u/s 234B"
         Me.txt234A.Name = "txt234A"
         Me.Label85.AutoSize = True
         Me.Label85.Name = "Label85"
+        Me.Label85.Text = "Interest u/s 234A"
         Me.txtTaxAfterRelief.Name = "txtTaxAfterRelief"
         Me.Label84.AutoSize = True
         Me.Label84.Name = "Label84"
+        Me.Label84.Text = "Balance Tax after Relief"
         Me.Label80.AutoSize = True
         Me.Label80.Name = "Label80"
+        Me.Label80.Text = "Relief u/s 89"
         Me.txtRelief.Name = "txtRelief"
         Me.txtTotalTaxSCCess.Name = "txtTotalTaxSCCess"
         Me.Label83.AutoSize = True
         Me.Label83.Name = "Label83"
+        Me.Label83.Text = "Total Tax, Surcharge and Cess"
         Me.Label82.AutoSize = True
         Me.Label82.Name = "Label82"
         Me.Label81.AutoSize = True
@@ -391,18 +418,22 @@ Partial Class frmITR1
         Me.txtCess.Name = "txtCess"
         Me.Label79.AutoSize = True
         Me.Label79.Name = "Label79"
+        Me.Label79.Text = "Education Cess"
         Me.Label78.AutoSize = True
         Me.Label78.Name = "Label78"
         Me.txtSurcharge.Name = "txtSurcharge"
         Me.Label77.AutoSize = True
         Me.Label77.Name = "Label77"
+        Me.Label77.Text = "Surcharge"
         Me.Label76.AutoSize = True
         Me.Label76.Name = "Label76"
         Me.Label121.AutoSize = True
         Me.Label121.Name = "Label121"
+        Me.Label121.Text = "Total TDS on Salary"
         Me.txtTotalTDS1.Name = "txtTotalTDS1"
         Me.Label120.AutoSize = True
         Me.Label120.Name = "Label120"
+        Me.Label120.Text = "Schedule TDS1: TDS on Salary"
         Me.sprTDS1.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprTDS1_Sheet1})
         Me.sprTDS1.Size = New System.Drawing.Size(900, 220)
         Me.sprTDS1.Name = "sprTDS1"
@@ -416,12 +447,15 @@ Partial Class frmITR1
         Me.sprTDS1_Sheet1.Columns.Get(0).Visible = False
         Me.Label119.AutoSize = True
         Me.Label119.Name = "Label119"
+        Me.Label119.Text = "Total Self-Assessment Tax"
         Me.txtSATotal.Name = "txtSATotal"
         Me.Label118.AutoSize = True
         Me.Label118.Name = "Label118"
+        Me.Label118.Text = "Total Advance Tax"
         Me.txtAdvTotal.Name = "txtAdvTotal"
         Me.Label117.AutoSize = True
         Me.Label117.Name = "Label117"
+        Me.Label117.Text = "Schedule IT: Advance Tax and Self-Assessment Tax Payments"
         Me.sprIT.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprIT_Sheet1})
         Me.sprIT.Size = New System.Drawing.Size(900, 220)
         Me.sprIT.Name = "sprIT"
@@ -441,6 +475,7 @@ Partial Class frmITR1
         Me.sprIT_Sheet1.Columns.Get(4).CellType = New FarPoint.Win.Spread.CellType.TextCellType()
         Me.Label116.AutoSize = True
         Me.Label116.Name = "Label116"
+        Me.Label116.Text = "Details of Bank Accounts"
         Me.sprBA.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprBA_Sheet1})
         Me.sprBA.Size = New System.Drawing.Size(900, 220)
         Me.sprBA.Name = "sprBA"
@@ -459,28 +494,36 @@ Partial Class frmITR1
         Me.txtTRPAmtPaid.Name = "txtTRPAmtPaid"
         Me.Label115.AutoSize = True
         Me.Label115.Name = "Label115"
+        Me.Label115.Text = "Amount to be paid to TRP"
         Me.txtTRPPin.Name = "txtTRPPin"
         Me.Label114.AutoSize = True
         Me.Label114.Name = "Label114"
+        Me.Label114.Text = "Identification No. of TRP"
         Me.txtTRPName.Name = "txtTRPName"
         Me.Label113.AutoSize = True
         Me.Label113.Name = "Label113"
+        Me.Label113.Text = "Name of TRP"
         Me.Label112.AutoSize = True
         Me.Label112.Name = "Label112"
         Me.mskDate.Name = "mskDate"
         Me.Label111.AutoSize = True
         Me.Label111.Name = "Label111"
+        Me.Label111.Text = "Date"
         Me.txtPlace.Name = "txtPlace"
         Me.Label110.AutoSize = True
         Me.Label110.Name = "Label110"
+        Me.Label110.Text = "Place"
         Me.txtSonDaughter.Name = "txtSonDaughter"
         Me.Label109.AutoSize = True
         Me.Label109.Name = "Label109"
+        Me.Label109.Text = "Son / Daughter of"
         Me.txtVerName.Name = "txtVerName"
         Me.Label108.AutoSize = True
         Me.Label108.Name = "Label108"
+        Me.Label108.Text = "Verification: I (Name)"
         Me.Label107.AutoSize = True
         Me.Label107.Name = "Label107"
+        Me.Label107.Text = "Schedule TDS2: TDS on Income other than Salary"
         Me.sprTDS2.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprTDS2_Sheet1})
         Me.sprTDS2.Size = New System.Drawing.Size(900, 220)
         Me.sprTDS2.Name = "sprTDS2"
@@ -498,85 +541,110 @@ Partial Class frmITR1
         Me.txtTotalTDS2.Name = "txtTotalTDS2"
         Me.Label122.AutoSize = True
         Me.Label122.Name = "Label122"
+        Me.Label122.Text = "Total TDS Claimed (other than Salary)"
         Me.btnFillFromMaster.Text = "FillFromMaster"
         Me.btnFillFromMaster.Name = "btnFillFromMaster"
         Me.txtOtherExempt.Name = "txtOtherExempt"
         Me.Label124.AutoSize = True
         Me.Label124.Name = "Label124"
+        Me.Label124.Text = "Exempt Income: Others"
         Me.Label123.AutoSize = True
         Me.Label123.Name = "Label123"
+        Me.Label123.Text = "Exempt Income: Agriculture"
         Me.txtAgriExempt.Name = "txtAgriExempt"
         Me.Label28.AutoSize = True
         Me.Label28.Name = "Label28"
+        Me.Label28.Text = "Residential Status"
         Me.cboResStatus.Items.AddRange(New Object() {"Resident", "Non-Resident", "R-NOR"})
         Me.cboResStatus.Name = "cboResStatus"
         Me.txtSpousePAN.Name = "txtSpousePAN"
         Me.Label30.AutoSize = True
         Me.Label30.Name = "Label30"
+        Me.Label30.Text = "PAN of Spouse"
         Me.txt80U.Name = "txt80U"
         Me.Label64.AutoSize = True
         Me.Label64.Name = "Label64"
+        Me.Label64.Text = "Deduction u/s 80U"
         Me.txt80TTA.Name = "txt80TTA"
         Me.txt80QQB.Name = "txt80QQB"
         Me.Label63.AutoSize = True
         Me.Label63.Name = "Label63"
+        Me.Label63.Text = "Deduction u/s 80TTA"
         Me.Label62.AutoSize = True
         Me.Label62.Name = "Label62"
+        Me.Label62.Text = "Deduction u/s 80QQB"
         Me.txt80RRB.Name = "txt80RRB"
         Me.Label61.AutoSize = True
         Me.Label61.Name = "Label61"
+        Me.Label61.Text = "Deduction u/s 80RRB"
         Me.txt80GGC.Name = "txt80GGC"
         Me.Label60.AutoSize = True
         Me.Label60.Name = "Label60"
+        Me.Label60.Text = "Deduction u/s 80GGC"
         Me.txt80GGA.Name = "txt80GGA"
         Me.Label59.AutoSize = True
         Me.Label59.Name = "Label59"
+        Me.Label59.Text = "Deduction u/s 80GGA"
         Me.txt80GG.Name = "txt80GG"
         Me.Label58.AutoSize = True
         Me.Label58.Name = "Label58"
+        Me.Label58.Text = "Deduction u/s 80GG"
         Me.txt80G.Name = "txt80G"
         Me.Label57.AutoSize = True
         Me.Label57.Name = "Label57"
+        Me.Label57.Text = "Deduction u/s 80G"
         Me.txt80EE.Name = "txt80EE"
         Me.lbl80EE.AutoSize = True
         Me.lbl80EE.Name = "lbl80EE"
+        Me.lbl80EE.Text = "Deduction u/s 80EE"
         Me.txt80E.Name = "txt80E"
         Me.Label55.AutoSize = True
         Me.Label55.Name = "Label55"
+        Me.Label55.Text = "Deduction u/s 80E"
         Me.txt80DDB.Name = "txt80DDB"
         Me.Label54.AutoSize = True
         Me.Label54.Name = "Label54"
+        Me.Label54.Text = "Deduction u/s 80DDB"
         Me.txt80DD.Name = "txt80DD"
         Me.txt80D.Name = "txt80D"
         Me.Label53.AutoSize = True
         Me.Label53.Name = "Label53"
+        Me.Label53.Text = "Deduction u/s 80DD"
         Me.Label52.AutoSize = True
         Me.Label52.Name = "Label52"
+        Me.Label52.Text = "Deduction u/s 80D"
         Me.txt80CCG.Name = "txt80CCG"
         Me.Label51.AutoSize = True
         Me.Label51.Name = "Label51"
+        Me.Label51.Text = "Deduction u/s 80CCG"
         Me.txt80CCD2.Name = "txt80CCD2"
         Me.Label50.AutoSize = True
         Me.Label50.Name = "Label50"
+        Me.Label50.Text = "Deduction u/s 80CCD(2)"
         Me.txt80CCD1.Name = "txt80CCD1"
         Me.Label49.AutoSize = True
         Me.Label49.Name = "Label49"
+        Me.Label49.Text = "Deduction u/s 80CCD(1)"
         Me.txt80CCC.Name = "txt80CCC"
         Me.Label48.AutoSize = True
         Me.Label48.Name = "Label48"
+        Me.Label48.Text = "Deduction u/s 80CCC"
         Me.txt80C.Name = "txt80C"
         Me.Label47.AutoSize = True
         Me.Label47.Name = "Label47"
+        Me.Label47.Text = "Deduction u/s 80C"
         Me.Label46.AutoSize = True
         Me.Label46.Name = "Label46"
         Me.txtGrossTotalIncome.Name = "txtGrossTotalIncome"
         Me.Label45.AutoSize = True
         Me.Label45.Name = "Label45"
+        Me.Label45.Text = "Gross Total Income"
         Me.Label44.AutoSize = True
         Me.Label44.Name = "Label44"
         Me.txtOtherIncome.Name = "txtOtherIncome"
         Me.Label43.AutoSize = True
         Me.Label43.Name = "Label43"
+        Me.Label43.Text = "Income from Other Sources"
         Me.Label42.AutoSize = True
         Me.Label42.Name = "Label42"
         Me.Label41.AutoSize = True
@@ -592,9 +660,11 @@ Partial Class frmITR1
         Me.radSelfOccupied.Name = "radSelfOccupied"
         Me.Label39.AutoSize = True
         Me.Label39.Name = "Label39"
+        Me.Label39.Text = "Income from One House Property"
         Me.txtSalIncome.Name = "txtSalIncome"
         Me.Label38.AutoSize = True
         Me.Label38.Name = "Label38"
+        Me.Label38.Text = "Income from Salary / Pension"
         Me.Label37.AutoSize = True
         Me.Label37.Name = "Label37"
         Me.Panel1.Name = "Panel1"
@@ -613,6 +683,7 @@ Partial Class frmITR1
         Me.lblAY.Name = "lblAY"
         Me.Label2.AutoSize = True
         Me.Label2.Name = "Label2"
+        Me.Label2.Text = "Assessment Year"
         Me.Label3.AutoSize = True
         Me.Label3.Name = "Label3"
         Me.Label1.AutoSize = True
@@ -621,76 +692,99 @@ Partial Class frmITR1
         Me.cboReturnType.Name = "cboReturnType"
         Me.Label4.AutoSize = True
         Me.Label4.Name = "Label4"
+        Me.Label4.Text = "Whether Original or Revised Return"
         Me.Label17.AutoSize = True
         Me.Label17.Name = "Label17"
+        Me.Label17.Text = "State"
         Me.txtCity.Name = "txtCity"
         Me.Label16.AutoSize = True
         Me.Label16.Name = "Label16"
+        Me.Label16.Text = "Town / City / District"
         Me.txtArea.Name = "txtArea"
         Me.Label15.AutoSize = True
         Me.Label15.Name = "Label15"
+        Me.Label15.Text = "Area / Locality"
         Me.txtRoad.Name = "txtRoad"
         Me.Label14.AutoSize = True
         Me.Label14.Name = "Label14"
+        Me.Label14.Text = "Road / Street / Post Office"
         Me.txtPremises.Name = "txtPremises"
         Me.Label13.AutoSize = True
         Me.Label13.Name = "Label13"
+        Me.Label13.Text = "Name of Premises / Building / Village"
         Me.txtFlat.Name = "txtFlat"
         Me.Label12.AutoSize = True
         Me.Label12.Name = "Label12"
+        Me.Label12.Text = "Flat / Door / Block No."
         Me.txtWard.Name = "txtWard"
         Me.Label11.AutoSize = True
         Me.Label11.Name = "Label11"
+        Me.Label11.Text = "Income Tax Ward / Circle"
         Me.mskDOB.Name = "mskDOB"
         Me.Label10.AutoSize = True
         Me.Label10.Name = "Label10"
+        Me.Label10.Text = "Date of Birth"
         Me.cboSex.Items.AddRange(New Object() {"Male", "Female"})
         Me.cboSex.Name = "cboSex"
         Me.Label9.AutoSize = True
         Me.Label9.Name = "Label9"
+        Me.Label9.Text = "Sex"
         Me.txtPAN.Name = "txtPAN"
         Me.Label8.AutoSize = True
         Me.Label8.Name = "Label8"
+        Me.Label8.Text = "PAN"
         Me.txtLastName.Name = "txtLastName"
         Me.Label7.AutoSize = True
         Me.Label7.Name = "Label7"
+        Me.Label7.Text = "Last Name"
         Me.txtMiddleName.Name = "txtMiddleName"
         Me.Label6.AutoSize = True
         Me.Label6.Name = "Label6"
+        Me.Label6.Text = "Middle Name"
         Me.txtFirstName.Name = "txtFirstName"
         Me.Label5.AutoSize = True
         Me.Label5.Name = "Label5"
+        Me.Label5.Text = "First Name"
         Me.Label27.AutoSize = True
         Me.Label27.Name = "Label27"
         Me.cboTaxStatus.Name = "cboTaxStatus"
         Me.Label26.AutoSize = True
         Me.Label26.Name = "Label26"
+        Me.Label26.Text = "Tax Status"
         Me.cboEmployerCategory.Name = "cboEmployerCategory"
         Me.Label24.AutoSize = True
         Me.Label24.Name = "Label24"
+        Me.Label24.Text = "Employer Category (if in employment)"
         Me.txtMobile2.Name = "txtMobile2"
         Me.Label23.AutoSize = True
         Me.Label23.Name = "Label23"
+        Me.Label23.Text = "Mobile No. 2"
         Me.txtMobile1.Name = "txtMobile1"
         Me.Label22.AutoSize = True
         Me.Label22.Name = "Label22"
+        Me.Label22.Text = "Mobile No. 1"
         Me.txtPhone.Name = "txtPhone"
         Me.txtSTD.Name = "txtSTD"
         Me.Label21.AutoSize = True
         Me.Label21.Name = "Label21"
+        Me.Label21.Text = "(STD Code) Phone No."
         Me.txtEmail.Name = "txtEmail"
         Me.Label20.AutoSize = True
         Me.Label20.Name = "Label20"
+        Me.Label20.Text = "Email Address"
         Me.txtPIN.Name = "txtPIN"
         Me.Label19.AutoSize = True
         Me.Label19.Name = "Label19"
+        Me.Label19.Text = "PIN Code"
         Me.txtCountry.Name = "txtCountry"
         Me.Label18.AutoSize = True
         Me.Label18.Name = "Label18"
+        Me.Label18.Text = "Country"
         Me.cboState.Name = "cboState"
         Me.cbo5A.Name = "cbo5A"
         Me.Label29.AutoSize = True
         Me.Label29.Name = "Label29"
+        Me.Label29.Text = "Return filed under section"
         Me.cboRetCode.Items.AddRange(New Object() {"11 - 139(1)", "12 - 139(4)", "13 - 142(1)", "14 - 148", "15 - 153A", "16 - 153C", "17 - 139(5)", "18 - 139(9)"})
         Me.cboRetCode.Name = "cboRetCode"
         Me.Label99.AutoSize = True
@@ -698,14 +792,18 @@ Partial Class frmITR1
         Me.txt80CCD1B.Name = "txt80CCD1B"
         Me.Label56.AutoSize = True
         Me.Label56.Name = "Label56"
+        Me.Label56.Text = "Deduction u/s 80CCD(1B)"
         Me.Label67.AutoSize = True
         Me.Label67.Name = "Label67"
+        Me.Label67.Text = "Total TCS Claimed"
         Me.txtTotalTCSClaimed.Name = "txtTotalTCSClaimed"
         Me.Label101.AutoSize = True
         Me.Label101.Name = "Label101"
+        Me.Label101.Text = "Schedule TCS: Tax Collected at Source"
         Me.txtTotalTCS.Name = "txtTotalTCS"
         Me.Label100.AutoSize = True
         Me.Label100.Name = "Label100"
+        Me.Label100.Text = "Total TCS Claimed this Year"
         Me.sprTCS.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprTCS_Sheet1})
         Me.sprTCS.Size = New System.Drawing.Size(900, 220)
         Me.sprTCS.Name = "sprTCS"
@@ -721,24 +819,31 @@ Partial Class frmITR1
         Me.txtAssetLiability.Name = "txtAssetLiability"
         Me.Label135.AutoSize = True
         Me.Label135.Name = "Label135"
+        Me.Label135.Text = "Liability in relation to Assets"
         Me.txtTotalAsset.Name = "txtTotalAsset"
         Me.Label134.AutoSize = True
         Me.Label134.Name = "Label134"
+        Me.Label134.Text = "Total Assets"
         Me.txtVehicles.Name = "txtVehicles"
         Me.Label133.AutoSize = True
         Me.Label133.Name = "Label133"
+        Me.Label133.Text = "Vehicles, Yachts, Boats and Aircrafts"
         Me.txtJewellery.Name = "txtJewellery"
         Me.Label132.AutoSize = True
         Me.Label132.Name = "Label132"
+        Me.Label132.Text = "Jewellery, Bullion etc."
         Me.txtCashInHand.Name = "txtCashInHand"
         Me.Label131.AutoSize = True
         Me.Label131.Name = "Label131"
+        Me.Label131.Text = "Cash in Hand"
         Me.Label130.AutoSize = True
         Me.Label130.Name = "Label130"
+        Me.Label130.Text = "Building"
         Me.txtBuilding.Name = "txtBuilding"
         Me.txtLand.Name = "txtLand"
         Me.Label129.AutoSize = True
         Me.Label129.Name = "Label129"
+        Me.Label129.Text = "Land"
         Me.Label128.AutoSize = True
         Me.Label128.Name = "Label128"
         Me.Label127.AutoSize = True
@@ -749,255 +854,32 @@ Partial Class frmITR1
         Me.Label125.Name = "Label125"
         Me.Label102.AutoSize = True
         Me.Label102.Name = "Label102"
-        Me.pnlLayout.Controls.Add(Me.Label25)
-        Me.pnlLayout.Controls.Add(Me.Label36)
-        Me.pnlLayout.Controls.Add(Me.txtAadhaar)
-        Me.pnlLayout.Controls.Add(Me.Label35)
-        Me.pnlLayout.Controls.Add(Me.cboAadhaar)
-        Me.pnlLayout.Controls.Add(Me.Label34)
-        Me.pnlLayout.Controls.Add(Me.mskNoticeDate)
-        Me.pnlLayout.Controls.Add(Me.Label33)
-        Me.pnlLayout.Controls.Add(Me.mskDateOfOriginalReturn)
-        Me.pnlLayout.Controls.Add(Me.Label32)
-        Me.pnlLayout.Controls.Add(Me.txtOriginalReceiptNo)
-        Me.pnlLayout.Controls.Add(Me.Label31)
-        Me.pnlLayout.Controls.Add(Me.txtTaxAfterRebate)
-        Me.pnlLayout.Controls.Add(Me.Label75)
-        Me.pnlLayout.Controls.Add(Me.Label74)
-        Me.pnlLayout.Controls.Add(Me.txtRebate87A)
-        Me.pnlLayout.Controls.Add(Me.Label73)
-        Me.pnlLayout.Controls.Add(Me.txtTaxPayableOnTotalIncome)
-        Me.pnlLayout.Controls.Add(Me.Label72)
-        Me.pnlLayout.Controls.Add(Me.Label71)
-        Me.pnlLayout.Controls.Add(Me.Label70)
-        Me.pnlLayout.Controls.Add(Me.txtTaxableIncome)
-        Me.pnlLayout.Controls.Add(Me.Label69)
-        Me.pnlLayout.Controls.Add(Me.Label68)
-        Me.pnlLayout.Controls.Add(Me.txtTotalDeduction)
-        Me.pnlLayout.Controls.Add(Me.Label66)
-        Me.pnlLayout.Controls.Add(Me.Label65)
-        Me.pnlLayout.Controls.Add(Me.txtNoOfBankAccount)
-        Me.pnlLayout.Controls.Add(Me.Label106)
-        Me.pnlLayout.Controls.Add(Me.Label105)
-        Me.pnlLayout.Controls.Add(Me.txtExemptIncome)
-        Me.pnlLayout.Controls.Add(Me.Label104)
-        Me.pnlLayout.Controls.Add(Me.Label103)
-        Me.pnlLayout.Controls.Add(Me.txtRefund)
-        Me.pnlLayout.Controls.Add(Me.Label98)
-        Me.pnlLayout.Controls.Add(Me.Label97)
-        Me.pnlLayout.Controls.Add(Me.txtTotalPayable)
-        Me.pnlLayout.Controls.Add(Me.Label96)
-        Me.pnlLayout.Controls.Add(Me.Label95)
-        Me.pnlLayout.Controls.Add(Me.txtTotalTaxesPaid)
-        Me.pnlLayout.Controls.Add(Me.Label94)
-        Me.pnlLayout.Controls.Add(Me.Label93)
-        Me.pnlLayout.Controls.Add(Me.txtTotalTDSClaimed)
-        Me.pnlLayout.Controls.Add(Me.Label92)
-        Me.pnlLayout.Controls.Add(Me.txtTotalSATax)
-        Me.pnlLayout.Controls.Add(Me.Label91)
-        Me.pnlLayout.Controls.Add(Me.txtTotalAdvTax)
-        Me.pnlLayout.Controls.Add(Me.Label90)
-        Me.pnlLayout.Controls.Add(Me.txtTotalTaxAndInterest)
-        Me.pnlLayout.Controls.Add(Me.Label89)
-        Me.pnlLayout.Controls.Add(Me.Label88)
-        Me.pnlLayout.Controls.Add(Me.txt234C)
-        Me.pnlLayout.Controls.Add(Me.Label87)
-        Me.pnlLayout.Controls.Add(Me.txt234B)
-        Me.pnlLayout.Controls.Add(Me.Label86)
-        Me.pnlLayout.Controls.Add(Me.txt234A)
-        Me.pnlLayout.Controls.Add(Me.Label85)
-        Me.pnlLayout.Controls.Add(Me.txtTaxAfterRelief)
-        Me.pnlLayout.Controls.Add(Me.Label84)
-        Me.pnlLayout.Controls.Add(Me.Label80)
-        Me.pnlLayout.Controls.Add(Me.txtRelief)
-        Me.pnlLayout.Controls.Add(Me.txtTotalTaxSCCess)
-        Me.pnlLayout.Controls.Add(Me.Label83)
-        Me.pnlLayout.Controls.Add(Me.Label82)
-        Me.pnlLayout.Controls.Add(Me.Label81)
-        Me.pnlLayout.Controls.Add(Me.txtCess)
-        Me.pnlLayout.Controls.Add(Me.Label79)
-        Me.pnlLayout.Controls.Add(Me.Label78)
-        Me.pnlLayout.Controls.Add(Me.txtSurcharge)
-        Me.pnlLayout.Controls.Add(Me.Label77)
-        Me.pnlLayout.Controls.Add(Me.Label76)
-        Me.pnlLayout.Controls.Add(Me.Label121)
-        Me.pnlLayout.Controls.Add(Me.txtTotalTDS1)
-        Me.pnlLayout.Controls.Add(Me.Label120)
-        Me.pnlLayout.Controls.Add(Me.sprTDS1)
-        Me.pnlLayout.Controls.Add(Me.Label119)
-        Me.pnlLayout.Controls.Add(Me.txtSATotal)
-        Me.pnlLayout.Controls.Add(Me.Label118)
-        Me.pnlLayout.Controls.Add(Me.txtAdvTotal)
-        Me.pnlLayout.Controls.Add(Me.Label117)
-        Me.pnlLayout.Controls.Add(Me.sprIT)
-        Me.pnlLayout.Controls.Add(Me.Label116)
-        Me.pnlLayout.Controls.Add(Me.sprBA)
-        Me.pnlLayout.Controls.Add(Me.txtTRPAmtPaid)
-        Me.pnlLayout.Controls.Add(Me.Label115)
-        Me.pnlLayout.Controls.Add(Me.txtTRPPin)
-        Me.pnlLayout.Controls.Add(Me.Label114)
-        Me.pnlLayout.Controls.Add(Me.txtTRPName)
-        Me.pnlLayout.Controls.Add(Me.Label113)
-        Me.pnlLayout.Controls.Add(Me.Label112)
-        Me.pnlLayout.Controls.Add(Me.mskDate)
-        Me.pnlLayout.Controls.Add(Me.Label111)
-        Me.pnlLayout.Controls.Add(Me.txtPlace)
-        Me.pnlLayout.Controls.Add(Me.Label110)
-        Me.pnlLayout.Controls.Add(Me.txtSonDaughter)
-        Me.pnlLayout.Controls.Add(Me.Label109)
-        Me.pnlLayout.Controls.Add(Me.txtVerName)
-        Me.pnlLayout.Controls.Add(Me.Label108)
-        Me.pnlLayout.Controls.Add(Me.Label107)
-        Me.pnlLayout.Controls.Add(Me.sprTDS2)
-        Me.pnlLayout.Controls.Add(Me.txtTotalTDS2)
-        Me.pnlLayout.Controls.Add(Me.Label122)
-        Me.pnlLayout.Controls.Add(Me.btnFillFromMaster)
-        Me.pnlLayout.Controls.Add(Me.txtOtherExempt)
-        Me.pnlLayout.Controls.Add(Me.Label124)
-        Me.pnlLayout.Controls.Add(Me.Label123)
-        Me.pnlLayout.Controls.Add(Me.txtAgriExempt)
-        Me.pnlLayout.Controls.Add(Me.Label28)
-        Me.pnlLayout.Controls.Add(Me.cboResStatus)
-        Me.pnlLayout.Controls.Add(Me.txtSpousePAN)
-        Me.pnlLayout.Controls.Add(Me.Label30)
-        Me.pnlLayout.Controls.Add(Me.txt80U)
-        Me.pnlLayout.Controls.Add(Me.Label64)
-        Me.pnlLayout.Controls.Add(Me.txt80TTA)
-        Me.pnlLayout.Controls.Add(Me.txt80QQB)
-        Me.pnlLayout.Controls.Add(Me.Label63)
-        Me.pnlLayout.Controls.Add(Me.Label62)
-        Me.pnlLayout.Controls.Add(Me.txt80RRB)
-        Me.pnlLayout.Controls.Add(Me.Label61)
-        Me.pnlLayout.Controls.Add(Me.txt80GGC)
-        Me.pnlLayout.Controls.Add(Me.Label60)
-        Me.pnlLayout.Controls.Add(Me.txt80GGA)
-        Me.pnlLayout.Controls.Add(Me.Label59)
-        Me.pnlLayout.Controls.Add(Me.txt80GG)
-        Me.pnlLayout.Controls.Add(Me.Label58)
-        Me.pnlLayout.Controls.Add(Me.txt80G)
-        Me.pnlLayout.Controls.Add(Me.Label57)
-        Me.pnlLayout.Controls.Add(Me.txt80EE)
-        Me.pnlLayout.Controls.Add(Me.lbl80EE)
-        Me.pnlLayout.Controls.Add(Me.txt80E)
-        Me.pnlLayout.Controls.Add(Me.Label55)
-        Me.pnlLayout.Controls.Add(Me.txt80DDB)
-        Me.pnlLayout.Controls.Add(Me.Label54)
-        Me.pnlLayout.Controls.Add(Me.txt80DD)
-        Me.pnlLayout.Controls.Add(Me.txt80D)
-        Me.pnlLayout.Controls.Add(Me.Label53)
-        Me.pnlLayout.Controls.Add(Me.Label52)
-        Me.pnlLayout.Controls.Add(Me.txt80CCG)
-        Me.pnlLayout.Controls.Add(Me.Label51)
-        Me.pnlLayout.Controls.Add(Me.txt80CCD2)
-        Me.pnlLayout.Controls.Add(Me.Label50)
-        Me.pnlLayout.Controls.Add(Me.txt80CCD1)
-        Me.pnlLayout.Controls.Add(Me.Label49)
-        Me.pnlLayout.Controls.Add(Me.txt80CCC)
-        Me.pnlLayout.Controls.Add(Me.Label48)
-        Me.pnlLayout.Controls.Add(Me.txt80C)
-        Me.pnlLayout.Controls.Add(Me.Label47)
-        Me.pnlLayout.Controls.Add(Me.Label46)
-        Me.pnlLayout.Controls.Add(Me.txtGrossTotalIncome)
-        Me.pnlLayout.Controls.Add(Me.Label45)
-        Me.pnlLayout.Controls.Add(Me.Label44)
-        Me.pnlLayout.Controls.Add(Me.txtOtherIncome)
-        Me.pnlLayout.Controls.Add(Me.Label43)
-        Me.pnlLayout.Controls.Add(Me.Label42)
-        Me.pnlLayout.Controls.Add(Me.Label41)
-        Me.pnlLayout.Controls.Add(Me.Label40)
-        Me.pnlLayout.Controls.Add(Me.txtHPIncome)
-        Me.pnlLayout.Controls.Add(Me.radLetOut)
-        Me.pnlLayout.Controls.Add(Me.radSelfOccupied)
-        Me.pnlLayout.Controls.Add(Me.Label39)
-        Me.pnlLayout.Controls.Add(Me.txtSalIncome)
-        Me.pnlLayout.Controls.Add(Me.Label38)
-        Me.pnlLayout.Controls.Add(Me.Label37)
-        Me.pnlLayout.Controls.Add(Me.btnSave)
-        Me.pnlLayout.Controls.Add(Me.btnPreview)
-        Me.pnlLayout.Controls.Add(Me.btnNonEReturnAck)
-        Me.pnlLayout.Controls.Add(Me.btnClose)
-        Me.pnlLayout.Controls.Add(Me.lblAssesseeNo)
-        Me.pnlLayout.Controls.Add(Me.lblAY)
-        Me.pnlLayout.Controls.Add(Me.Label2)
-        Me.pnlLayout.Controls.Add(Me.Label3)
-        Me.pnlLayout.Controls.Add(Me.Label1)
-        Me.pnlLayout.Controls.Add(Me.cboReturnType)
-        Me.pnlLayout.Controls.Add(Me.Label4)
-        Me.pnlLayout.Controls.Add(Me.Label17)
-        Me.pnlLayout.Controls.Add(Me.txtCity)
-        Me.pnlLayout.Controls.Add(Me.Label16)
-        Me.pnlLayout.Controls.Add(Me.txtArea)
-        Me.pnlLayout.Controls.Add(Me.Label15)
-        Me.pnlLayout.Controls.Add(Me.txtRoad)
-        Me.pnlLayout.Controls.Add(Me.Label14)
-        Me.pnlLayout.Controls.Add(Me.txtPremises)
-        Me.pnlLayout.Controls.Add(Me.Label13)
-        Me.pnlLayout.Controls.Add(Me.txtFlat)
-        Me.pnlLayout.Controls.Add(Me.Label12)
-        Me.pnlLayout.Controls.Add(Me.txtWard)
-        Me.pnlLayout.Controls.Add(Me.Label11)
-        Me.pnlLayout.Controls.Add(Me.mskDOB)
-        Me.pnlLayout.Controls.Add(Me.Label10)
-        Me.pnlLayout.Controls.Add(Me.cboSex)
-        Me.pnlLayout.Controls.Add(Me.Label9)
-        Me.pnlLayout.Controls.Add(Me.txtPAN)
-        Me.pnlLayout.Controls.Add(Me.Label8)
-        Me.pnlLayout.Controls.Add(Me.txtLastName)
-        Me.pnlLayout.Controls.Add(Me.Label7)
-        Me.pnlLayout.Controls.Add(Me.txtMiddleName)
-        Me.pnlLayout.Controls.Add(Me.Label6)
-        Me.pnlLayout.Controls.Add(Me.txtFirstName)
-        Me.pnlLayout.Controls.Add(Me.Label5)
-        Me.pnlLayout.Controls.Add(Me.Label27)
-        Me.pnlLayout.Controls.Add(Me.cboTaxStatus)
-        Me.pnlLayout.Controls.Add(Me.Label26)
-        Me.pnlLayout.Controls.Add(Me.cboEmployerCategory)
-        Me.pnlLayout.Controls.Add(Me.Label24)
-        Me.pnlLayout.Controls.Add(Me.txtMobile2)
-        Me.pnlLayout.Controls.Add(Me.Label23)
-        Me.pnlLayout.Controls.Add(Me.txtMobile1)
-        Me.pnlLayout.Controls.Add(Me.Label22)
-        Me.pnlLayout.Controls.Add(Me.txtPhone)
-        Me.pnlLayout.Controls.Add(Me.txtSTD)
-        Me.pnlLayout.Controls.Add(Me.Label21)
-        Me.pnlLayout.Controls.Add(Me.txtEmail)
-        Me.pnlLayout.Controls.Add(Me.Label20)
-        Me.pnlLayout.Controls.Add(Me.txtPIN)
-        Me.pnlLayout.Controls.Add(Me.Label19)
-        Me.pnlLayout.Controls.Add(Me.txtCountry)
-        Me.pnlLayout.Controls.Add(Me.Label18)
-        Me.pnlLayout.Controls.Add(Me.cboState)
-        Me.pnlLayout.Controls.Add(Me.cbo5A)
-        Me.pnlLayout.Controls.Add(Me.Label29)
-        Me.pnlLayout.Controls.Add(Me.cboRetCode)
-        Me.pnlLayout.Controls.Add(Me.Label99)
-        Me.pnlLayout.Controls.Add(Me.txt80CCD1B)
-        Me.pnlLayout.Controls.Add(Me.Label56)
-        Me.pnlLayout.Controls.Add(Me.Label67)
-        Me.pnlLayout.Controls.Add(Me.txtTotalTCSClaimed)
-        Me.pnlLayout.Controls.Add(Me.Label101)
-        Me.pnlLayout.Controls.Add(Me.txtTotalTCS)
-        Me.pnlLayout.Controls.Add(Me.Label100)
-        Me.pnlLayout.Controls.Add(Me.sprTCS)
-        Me.pnlLayout.Controls.Add(Me.txtAssetLiability)
-        Me.pnlLayout.Controls.Add(Me.Label135)
-        Me.pnlLayout.Controls.Add(Me.txtTotalAsset)
-        Me.pnlLayout.Controls.Add(Me.Label134)
-        Me.pnlLayout.Controls.Add(Me.txtVehicles)
-        Me.pnlLayout.Controls.Add(Me.Label133)
-        Me.pnlLayout.Controls.Add(Me.txtJewellery)
-        Me.pnlLayout.Controls.Add(Me.Label132)
-        Me.pnlLayout.Controls.Add(Me.txtCashInHand)
-        Me.pnlLayout.Controls.Add(Me.Label131)
-        Me.pnlLayout.Controls.Add(Me.Label130)
-        Me.pnlLayout.Controls.Add(Me.txtBuilding)
-        Me.pnlLayout.Controls.Add(Me.txtLand)
-        Me.pnlLayout.Controls.Add(Me.Label129)
-        Me.pnlLayout.Controls.Add(Me.Label128)
-        Me.pnlLayout.Controls.Add(Me.Label127)
-        Me.pnlLayout.Controls.Add(Me.Label126)
-        Me.pnlLayout.Controls.Add(Me.Label125)
-        Me.pnlLayout.Controls.Add(Me.Label102)
+        ' Each grid's title takes a line of its own, over the grid.
+        For Each title In {Me.Label116, Me.Label117, Me.Label120, Me.Label107, Me.Label101} : title.MinimumSize = New System.Drawing.Size(900, 0) : Next
+        Me.pnlLayout.Controls.AddRange(New System.Windows.Forms.Control() {Me.btnFillFromMaster, Pair(Me.Label2, Me.lblAY), Pair(Me.Label4, Me.cboReturnType), Pair(Me.Label5, Me.txtFirstName), Pair(Me.Label6, Me.txtMiddleName), Pair(Me.Label7, Me.txtLastName),
+            Pair(Me.Label8, Me.txtPAN), Pair(Me.Label12, Me.txtFlat), Pair(Me.Label13, Me.txtPremises), Pair(Me.Label14, Me.txtRoad), Pair(Me.Label15, Me.txtArea), Pair(Me.Label16, Me.txtCity),
+            Pair(Me.Label17, Me.cboState), Pair(Me.Label18, Me.txtCountry), Pair(Me.Label19, Me.txtPIN), Pair(Me.Label10, Me.mskDOB), Pair(Me.Label24, Me.cboEmployerCategory), Pair(Me.Label9, Me.cboSex),
+            Pair(Me.Label20, Me.txtEmail), Pair(Me.Label22, Me.txtMobile1), Pair(Me.Label21, Me.txtSTD, Me.txtPhone), Pair(Me.Label23, Me.txtMobile2), Pair(Me.Label11, Me.txtWard), Pair(Me.Label29, Me.cboRetCode),
+            Pair(Me.Label31, Me.txtOriginalReceiptNo), Pair(Me.Label32, Me.mskDateOfOriginalReturn), Pair(Me.Label33, Me.mskNoticeDate), Pair(Me.Label28, Me.cboResStatus), Pair(Me.Label25, Me.cbo5A), Pair(Me.Label30, Me.txtSpousePAN),
+            Pair(Me.Label34, Me.cboAadhaar), Pair(Me.Label35, Me.txtAadhaar), Pair(Me.Label26, Me.cboTaxStatus), Pair(Me.Label38, Me.txtSalIncome), Pair(Me.Label39, Me.radSelfOccupied, Me.radLetOut, Me.txtHPIncome), Pair(Me.Label43, Me.txtOtherIncome),
+            Pair(Me.Label45, Me.txtGrossTotalIncome), Pair(Me.Label47, Me.txt80C), Pair(Me.Label48, Me.txt80CCC), Pair(Me.Label49, Me.txt80CCD1), Pair(Me.Label56, Me.txt80CCD1B), Pair(Me.Label50, Me.txt80CCD2),
+            Pair(Me.Label51, Me.txt80CCG), Pair(Me.Label52, Me.txt80D), Pair(Me.Label53, Me.txt80DD), Pair(Me.Label54, Me.txt80DDB), Pair(Me.Label55, Me.txt80E), Pair(Me.lbl80EE, Me.txt80EE),
+            Pair(Me.Label57, Me.txt80G), Pair(Me.Label58, Me.txt80GG), Pair(Me.Label59, Me.txt80GGA), Pair(Me.Label60, Me.txt80GGC), Pair(Me.Label61, Me.txt80RRB), Pair(Me.Label62, Me.txt80QQB),
+            Pair(Me.Label63, Me.txt80TTA), Pair(Me.Label64, Me.txt80U), Pair(Me.Label66, Me.txtTotalDeduction), Pair(Me.Label69, Me.txtTaxableIncome), Pair(Me.Label72, Me.txtTaxPayableOnTotalIncome), Pair(Me.Label73, Me.txtRebate87A),
+            Pair(Me.Label75, Me.txtTaxAfterRebate), Pair(Me.Label77, Me.txtSurcharge), Pair(Me.Label79, Me.txtCess), Pair(Me.Label83, Me.txtTotalTaxSCCess), Pair(Me.Label80, Me.txtRelief), Pair(Me.Label84, Me.txtTaxAfterRelief),
+            Pair(Me.Label85, Me.txt234A), Pair(Me.Label86, Me.txt234B), Pair(Me.Label87, Me.txt234C), Pair(Me.Label89, Me.txtTotalTaxAndInterest), Pair(Me.Label90, Me.txtTotalAdvTax), Pair(Me.Label91, Me.txtTotalSATax),
+            Pair(Me.Label92, Me.txtTotalTDSClaimed), Pair(Me.Label67, Me.txtTotalTCSClaimed), Pair(Me.Label94, Me.txtTotalTaxesPaid), Pair(Me.Label96, Me.txtTotalPayable), Pair(Me.Label98, Me.txtRefund), Pair(Me.Label123, Me.txtAgriExempt),
+            Pair(Me.Label124, Me.txtOtherExempt), Pair(Me.Label104, Me.txtExemptIncome), Pair(Me.Label106, Me.txtNoOfBankAccount), Me.Label116, Me.sprBA, Me.Label117, Me.sprIT, Pair(Me.Label118, Me.txtAdvTotal),
+            Pair(Me.Label119, Me.txtSATotal), Me.Label120, Me.sprTDS1, Pair(Me.Label121, Me.txtTotalTDS1), Me.Label107, Me.sprTDS2, Pair(Me.Label122, Me.txtTotalTDS2), Me.Label101, Me.sprTCS,
+            Pair(Me.Label100, Me.txtTotalTCS), Pair(Me.Label129, Me.txtLand), Pair(Me.Label130, Me.txtBuilding), Pair(Me.Label131, Me.txtCashInHand), Pair(Me.Label132, Me.txtJewellery), Pair(Me.Label133, Me.txtVehicles),
+            Pair(Me.Label134, Me.txtTotalAsset), Pair(Me.Label135, Me.txtAssetLiability), Pair(Me.Label108, Me.txtVerName), Pair(Me.Label109, Me.txtSonDaughter), Pair(Me.Label110, Me.txtPlace), Pair(Me.Label111, Me.mskDate),
+            Pair(Me.Label113, Me.txtTRPName), Pair(Me.Label114, Me.txtTRPPin), Pair(Me.Label115, Me.txtTRPAmtPaid), Me.btnSave, Me.btnPreview, Me.btnNonEReturnAck,
+            Me.btnClose, Me.lblAssesseeNo, Me.Label36, Me.Label74, Me.Label71, Me.Label70,
+            Me.Label68, Me.Label65, Me.Label105, Me.Label103, Me.Label97, Me.Label95,
+            Me.Label93, Me.Label88, Me.Label82, Me.Label81, Me.Label78, Me.Label76,
+            Me.Label112, Me.Label46, Me.Label44, Me.Label42, Me.Label41, Me.Label40,
+            Me.Label37, Me.Label3, Me.Label1, Me.Label27, Me.Label99, Me.Label128,
+            Me.Label127, Me.Label126, Me.Label125, Me.Label102})
         Me.pnlLayout.Dock = System.Windows.Forms.DockStyle.Fill
         Me.pnlLayout.AutoScroll = True
         Me.pnlLayout.Name = "pnlLayout"
@@ -1007,5 +889,12 @@ Partial Class frmITR1
         Me.Text = "ITR 1"
         Me.ResumeLayout(False)
     End Sub
+
+    ' A caption and its box (or boxes) side by side in the scrolling panel.
+    Private Function Pair(ParamArray items() As System.Windows.Forms.Control) As System.Windows.Forms.FlowLayoutPanel
+        Dim panel As New System.Windows.Forms.FlowLayoutPanel With {.AutoSize = True}
+        panel.Controls.AddRange(items)
+        Return panel
+    End Function
 
 End Class
