@@ -3615,22 +3615,31 @@ Partial Class frmForm16TRACES
 
     End Sub
 
-    ''' <summary>The controls of this older form that the FY 2018-19 layout lacks: plain, in one row.</summary>
+    ''' <summary>The controls of this older form that the FY 2018-19 layout lacks: the other-income grid below Part-B (I)
+    ''' and the 80C/80CCC/80CCD investment grid under 10(d) of Part-B (II), with the columns their save and load read,
+    ''' placed by the scaled controls around them; the text boxes plain, in one row.</summary>
     Private Sub InitializeComponentTRACES()
         Me.sprInvestment = New FarPoint.Win.Spread.FpSpread()
         Me.sprInvestment.Name = "sprInvestment"
         Me.sprInvestment_Sheet1 = New FarPoint.Win.Spread.SheetView()
         Me.sprInvestment.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprInvestment_Sheet1})
-        Me.sprInvestment.Location = New System.Drawing.Point(8, 4)
-        Me.sprInvestment.Size = New System.Drawing.Size(40, 20)
-        Me.Controls.Add(Me.sprInvestment)
+        Me.sprInvestment.Bounds = New System.Drawing.Rectangle(Me.sprSection10.Left, Me.Label101.Bottom + 6, Me.sprSection10.Width, Me.sprDeduction.Top - Me.Label101.Bottom - 12)
+        Me.sprInvestment_Sheet1.ColumnCount = 3
+        Me.sprInvestment_Sheet1.Columns.Get(0).Label = "Investments"
+        Me.sprInvestment_Sheet1.Columns.Get(0).Width = 325.0!
+        Me.sprInvestment_Sheet1.Columns.Get(1).Label = "Sections"
+        Me.sprInvestment_Sheet1.Columns.Get(2).Label = "Amount"
+        Me.TabPage5.Controls.Add(Me.sprInvestment)
         Me.sprOtherIncome = New FarPoint.Win.Spread.FpSpread()
         Me.sprOtherIncome.Name = "sprOtherIncome"
         Me.sprOtherIncome_Sheet1 = New FarPoint.Win.Spread.SheetView()
         Me.sprOtherIncome.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprOtherIncome_Sheet1})
-        Me.sprOtherIncome.Location = New System.Drawing.Point(52, 4)
-        Me.sprOtherIncome.Size = New System.Drawing.Size(40, 20)
-        Me.Controls.Add(Me.sprOtherIncome)
+        Me.sprOtherIncome.Bounds = New System.Drawing.Rectangle(Me.sprSection10.Left, Me.Label78.Bottom + 8, Me.sprSection10.Width, 120)
+        Me.sprOtherIncome_Sheet1.ColumnCount = 2
+        Me.sprOtherIncome_Sheet1.Columns.Get(0).Label = "Income"
+        Me.sprOtherIncome_Sheet1.Columns.Get(0).Width = 325.0!
+        Me.sprOtherIncome_Sheet1.Columns.Get(1).Label = "Rs."
+        Me.TabPage4.Controls.Add(Me.sprOtherIncome)
         Me.txtDeductible80CCE = New System.Windows.Forms.TextBox()
         Me.txtDeductible80CCE.Name = "txtDeductible80CCE"
         Me.txtDeductible80CCE.Location = New System.Drawing.Point(96, 4)
