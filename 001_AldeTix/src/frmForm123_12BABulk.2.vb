@@ -264,12 +264,12 @@ ErrPart:
             Row("EmployeeName") = sprPerquisitesMaster_Sheet1.Cells(i, 1).Text
             Row("PAN") = sprPerquisitesMaster_Sheet1.Cells(i, 2).Text
             Row("Aadharno") = sprPerquisitesMaster_Sheet1.Cells(i, 3).Text
-            Row("EmployeeDesignation") = sprPerquisitesMaster_Sheet1.Cells(i, 4).Text
-            Row("IncomeSalary") = Val(sprPerquisitesMaster_Sheet1.Cells(i, 6).Value)
-            Row("TDSSalary") = Val(sprPerquisitesMaster_Sheet1.Cells(i, 7).Value)
-            Row("TaxPaidEmployer") = Val(sprPerquisitesMaster_Sheet1.Cells(i, 8).Value)
-            Row("DateofPayment") = sprPerquisitesMaster_Sheet1.Cells(i, 9).Text
-            Row("IsDirector") = sprPerquisitesMaster_Sheet1.Cells(i, 10).Text
+            Row("EmployeeDesignation") = sprPerquisitesMaster_Sheet1.Cells(i, 7).Text
+            Row("IncomeSalary") = Val(sprPerquisitesMaster_Sheet1.Cells(i, 9).Value)
+            Row("TDSSalary") = Val(sprPerquisitesMaster_Sheet1.Cells(i, 10).Value)
+            Row("TaxPaidEmployer") = Val(sprPerquisitesMaster_Sheet1.Cells(i, 11).Value)
+            Row("DateofPayment") = sprPerquisitesMaster_Sheet1.Cells(i, 12).Text
+            Row("IsDirector") = sprPerquisitesMaster_Sheet1.Cells(i, 13).Text
             If Id = 0 Then
                 dt.Rows.Add(Row)
             End If
@@ -288,7 +288,7 @@ ErrPart:
     End Sub
     Private Sub LoadForm123_12BABulkMaster()
         Dim strSQL As String
-        strSQL = "Select LinkId,EmployeeName,PAN,Aadharno,EmployeeDesignation,'',IncomeSalary,TDSSalary,TaxPaidEmployer,DateofPayment,IsDirector " & _
+        strSQL = "Select LinkId,EmployeeName,PAN,Aadharno,'','','',EmployeeDesignation,'',IncomeSalary,TDSSalary,TaxPaidEmployer,DateofPayment,IsDirector " & _
                      "From TDS_Form123_12BABulkMaster  Where AssesseeNo =" & Val(lblAssesseeNo.Text) & " And FY='" & Replace(txtFY.Text, "'", "''") & "' Order By LinkId"
         Dim dt As DataTable = GetTable(strSQL)
         ' RowCount is set to 0 before binding so rows from an earlier load do not remain.
@@ -388,8 +388,8 @@ ErrPart:
     End Sub
 
     Private Sub sprPerquisitesMaster_ButtonClicked(sender As Object, e As EditorNotifyEventArgs) Handles sprPerquisitesMaster.ButtonClicked
-        ' Column 5 is the button column, matching the blank field in the load query.
-        If e.Column = 5 Then
+        ' Column 8 is the button column, matching the last blank field in the load query.
+        If e.Column = 8 Then
             ' Details are keyed by the master LinkId, so they can only be opened for a saved
             ' master row.
             If Val(sprPerquisitesMaster_Sheet1.Cells(e.Row, 0).Value) > 0 Then

@@ -33,6 +33,29 @@ Public Class Form12BATests
         Dim text = PdfText(Steps.ExportPreview("form12ba"))
         Assert.True(text.Contains("EMPLOYEETWO"), text)
         Assert.True(text.Contains("MANAGER"), text)
+
+        ' A second employee typed under the column headings and saved, then the Details button
+        ' pressed on that row and a perquisite entered.
+        Dim shown = Ui.Run(Function()
+                               Dim f = Deductor.Child("frmForm123_12BABulk")
+                               Dim spread = Field(Of FarPoint.Win.Spread.FpSpread)(f, "sprPerquisitesMaster")
+                               Dim sheet = spread.ActiveSheet
+                               Dim col = Function(h As String) Enumerable.Range(0, sheet.ColumnCount).First(Function(c) sheet.Columns(c).Label.StartsWith(h))
+                               For Each x In {"Name=EMPLOYEE SIX", "PAN=AAAPS1234S", "Employee Designation=CLERK", "Income=300000", "TDS=5000"}
+                                   sheet.Cells(1, col(x.Split("="c)(0))).Value = x.Split("="c)(1)
+                               Next
+                               Ctl(Of Button)(f, "btnSave").PerformClick()
+                               spread.SetViewportLeftColumn(0, 0, col("Perq"))
+                               Dim rect = CType(spread.GetType().GetMethod("CellRect", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(spread, New Object() {1, col("Perq")}), Drawing.Rectangle)
+                               GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(spread, New Object() {New MouseEventArgs(MouseButtons.Left, 1, rect.X + 3, rect.Y + 3, 0)})
+                               Field(Of FarPoint.Win.Spread.SheetView)(f, "sprDetailsOfPerquisites_Sheet1").Cells(0, 2).Value = 40000
+                               Ctl(Of Button)(f, "btnDetailsSave").PerformClick()
+                               Return sheet.Cells(1, col("Employee Designation")).Text & "|" & sheet.Cells(1, col("TDS")).Text
+                           End Function)
+        Assert.Equal("CLERK|5000", shown)
+        Dim link = "(Select LinkId From TDS_Form123_12BABulkMaster Where AssesseeNo=" & no & " And PAN='AAAPS1234S')"
+        Assert.Equal("CLERK|300000|5000", CStr(Sql("Select Concat(EmployeeDesignation, '|', IncomeSalary, '|', TDSSalary) From TDS_Form123_12BABulkMaster Where LinkId=" & link)))
+        Assert.Equal("40000", CStr(Sql("Select Value From TDS_Form123_12BABulkDetails Where Prerequisite='Accomodation' And LinkID=" & link)))
         Deductor.CloseChildren()
     End Sub
 
