@@ -37,7 +37,8 @@ Public Class frmChallanReport
                     ' message, while a single chosen quarter shows an error instead.
                     If GalreRen_TDS.CheckTableExist(strTable1) = True And GalreRen_TDS.CheckTableExist(strTable2) = True Then
                         ' The LEFT JOIN keeps slips that no deduction row points to, with
-                        ' UtilizedAmount 0. Balance is the tax part only, not the full deposit.
+                        ' UtilizedAmount 0. Balance is the tax part only, not the full deposit:
+                        ' tax, surcharge and cess, as each row's TotalTDS holds them together.
                         ' For example, TDS 10000, interest 200 and utilized 7500 give
                         ' ChallanAmount 10200 but BalanceAmount 2500. Deduction rows of the
                         ' year table point at their slip in TDS_ComputationChallan through
@@ -56,7 +57,7 @@ Public Class frmChallanReport
                    " C.DateOfDeposit, " &
                    " C.MinorHead, " &
                    " COALESCE(T.UtilizedAmount,0) AS UtilizedAmount, " &
-                   " C.TDS - COALESCE(T.UtilizedAmount,0) AS BalanceAmount " &
+                   " C.TDS + COALESCE(C.Surcharge,0) + COALESCE(C.EduCess,0) - COALESCE(T.UtilizedAmount,0) AS BalanceAmount " &
                    "FROM " & strTable1 & " C " &
                    "LEFT JOIN ( " &
                    "   SELECT TagedChallanID, " &
@@ -99,7 +100,7 @@ Public Class frmChallanReport
                    " C.DateOfDeposit, " &
                    " C.MinorHead, " &
                    " COALESCE(T.UtilizedAmount,0) AS UtilizedAmount, " &
-                   " C.TDS - COALESCE(T.UtilizedAmount,0) AS BalanceAmount " &
+                   " C.TDS + COALESCE(C.Surcharge,0) + COALESCE(C.EduCess,0) - COALESCE(T.UtilizedAmount,0) AS BalanceAmount " &
                    "FROM " & strTable1 & " C " &
                    "LEFT JOIN ( " &
                    "   SELECT TagedChallanID, " &
@@ -144,7 +145,7 @@ Public Class frmChallanReport
                    " C.DateOfDeposit AS DateOfChallan, " &
                    " C.MinorHead, " &
                    " COALESCE(T.UtilizedAmount,0) AS UtilizedAmount, " &
-                   " C.TDS - COALESCE(T.UtilizedAmount,0) AS BalanceAmount " &
+                   " C.TDS + COALESCE(C.Surcharge,0) + COALESCE(C.EduCess,0) - COALESCE(T.UtilizedAmount,0) AS BalanceAmount " &
                    "FROM " & strTable1 & " C " &
                    "LEFT JOIN ( " &
                    "   SELECT TagedChallanID, " &
@@ -184,7 +185,7 @@ Public Class frmChallanReport
                    " C.DateOfDeposit AS DateOfChallan, " &
                    " C.MinorHead, " &
                    " COALESCE(T.UtilizedAmount,0) AS UtilizedAmount, " &
-                   " C.TDS - COALESCE(T.UtilizedAmount,0) AS BalanceAmount " &
+                   " C.TDS + COALESCE(C.Surcharge,0) + COALESCE(C.EduCess,0) - COALESCE(T.UtilizedAmount,0) AS BalanceAmount " &
                    "FROM " & strTable1 & " C " &
                    "LEFT JOIN ( " &
                    "   SELECT TagedChallanID, " &
@@ -213,8 +214,8 @@ Public Class frmChallanReport
 
                     If GalreRen_TDS.CheckTableExist(strTable1) = True And GalreRen_TDS.CheckTableExist(strTable2) = True Then
                         ' Form 143 saves the tax collected in the challan's TDS column, shown as
-                        ' TCS; the balance is that minus utilized, under the same grid headings as
-                        ' the other forms.
+                        ' TCS; the balance is that with its surcharge and cess, minus utilized,
+                        ' under the same grid headings as the other forms.
                         strQuery = "SELECT " &
                    "'" & Quater & "' AS Quarter, " &
                    " C.ChallanID AS SrNo, " &
@@ -229,7 +230,7 @@ Public Class frmChallanReport
                    " C.DateOfDeposit AS DateOfChallan, " &
                    " C.MinorHead, " &
                    " COALESCE(T.UtilizedAmount,0) AS UtilizedAmount, " &
-                   " C.TDS - COALESCE(T.UtilizedAmount,0) AS BalanceAmount " &
+                   " C.TDS + COALESCE(C.Surcharge,0) + COALESCE(C.EduCess,0) - COALESCE(T.UtilizedAmount,0) AS BalanceAmount " &
                    "FROM " & strTable1 & " C " &
                    "LEFT JOIN ( " &
                    "   SELECT TagedChallanID, " &
@@ -270,7 +271,7 @@ Public Class frmChallanReport
                    " C.DateOfDeposit AS DateOfChallan, " &
                    " C.MinorHead, " &
                    " COALESCE(T.UtilizedAmount,0) AS UtilizedAmount, " &
-                   " C.TDS - COALESCE(T.UtilizedAmount,0) AS BalanceAmount " &
+                   " C.TDS + COALESCE(C.Surcharge,0) + COALESCE(C.EduCess,0) - COALESCE(T.UtilizedAmount,0) AS BalanceAmount " &
                    "FROM " & strTable1 & " C " &
                    "LEFT JOIN ( " &
                    "   SELECT TagedChallanID, " &
@@ -312,7 +313,7 @@ Public Class frmChallanReport
                    " C.DateOfDeposit AS DateOfChallan, " &
                    " C.MinorHead, " &
                    " COALESCE(T.UtilizedAmount,0) AS UtilizedAmount, " &
-                   " C.TDS - COALESCE(T.UtilizedAmount,0) AS BalanceAmount " &
+                   " C.TDS + COALESCE(C.Surcharge,0) + COALESCE(C.EduCess,0) - COALESCE(T.UtilizedAmount,0) AS BalanceAmount " &
                    "FROM " & strTable1 & " C " &
                    "LEFT JOIN ( " &
                    "   SELECT TagedChallanID, " &
@@ -352,7 +353,7 @@ Public Class frmChallanReport
                    " C.DateOfDeposit AS DateOfChallan, " &
                    " C.MinorHead, " &
                    " COALESCE(T.UtilizedAmount,0) AS UtilizedAmount, " &
-                   " C.TDS - COALESCE(T.UtilizedAmount,0) AS BalanceAmount " &
+                   " C.TDS + COALESCE(C.Surcharge,0) + COALESCE(C.EduCess,0) - COALESCE(T.UtilizedAmount,0) AS BalanceAmount " &
                    "FROM " & strTable1 & " C " &
                    "LEFT JOIN ( " &
                    "   SELECT TagedChallanID, " &

@@ -38,7 +38,7 @@ Public Class Form138Tests
     End Sub
 
     ' A challan prepared for all records is a Form 138 challan: the form's challan list and the
-    ' challan report show it, the salary row's tax counted as used.
+    ' challan report show it, the salary row's tax with its cess counted as used, nothing left.
     <Fact>
     Public Sub ChallanForAllRecords_IsListedAndReported()
         Dim no = EnterRow("AAAPE1234E", "30/04/2026")
@@ -48,9 +48,11 @@ Public Class Form138Tests
         Dim shown = Ui.Run(Function()
                                Dim list = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprChallan_Sheet1")
                                Dim report = Challans.Report("Q1", "138")
-                               Return {list.Cells(0, 1).Text, CStr(report.RowCount), report.Cells(0, 1).Text, CStr(Val(report.Cells(0, 12).Value))}
+                               Return {list.Cells(0, 1).Text, CStr(report.RowCount), report.Cells(0, 1).Text, CStr(Val(report.Cells(0, 12).Value)), CStr(Val(report.Cells(0, 13).Value))}
                            End Function)
-        Assert.Equal({id, "1", id, "5000"}, shown)
+        Assert.Equal({id, "1", id, "5000"}, shown.Take(4))
+        ' The challan rounds its tax and its cess up, each to the rupee.
+        Assert.InRange(Val(shown(4)), -1, 1)
         Deductor.CloseChildren()
     End Sub
 

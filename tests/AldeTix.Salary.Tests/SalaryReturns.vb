@@ -2,7 +2,7 @@
 ' the client list's Q1 label, a row typed into its entry grid and saved (F5); and Form 138's Q4
 ' salary annexure opened from its button, with an employee's year typed in.
 Public Module SalaryReturns
-    ''' <summary>Opens Form 138 for Q1 and saves one salary row of EMPLOYEE ONE, its tax deducted and deposited.</summary>
+    ''' <summary>Opens Form 138 for Q1 and saves one salary row of EMPLOYEE ONE, its tax deducted and deposited (with cess).</summary>
     Public Function Form138(pan As String, deductionDate As String, amount As Integer, tax As Integer) As Form
         Return Ui.Run(Function()
                           Click(Ctl(Of Label)(DefaultForm("frmAssesseeIndex"), "lbl24Q1"))
@@ -14,7 +14,8 @@ Public Module SalaryReturns
                           sheet.Cells(1, 1).Value = deductionDate
                           sheet.Cells(5, 1).Value = amount
                           sheet.Cells(1, 3).Value = tax
-                          sheet.Cells(2, 3).Value = tax
+                          ' The form splits the total typed into tax and cess as the entry changes.
+                          f.GetType().GetMethod("sprEntry_EditChange", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {Nothing, New FarPoint.Win.Spread.EditorNotifyEventArgs(1, 3)})
                           sheet.Cells(6, 3).Value = "Yes"
                           Ctl(Of Button)(f, "btnF5").PerformClick()
                           Return f
