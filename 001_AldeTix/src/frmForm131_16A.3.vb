@@ -207,7 +207,8 @@ PopulateAcknowledgement_Error:
                 "FormDate nvarchar(50) NULL," & _
                 "Branch nvarchar(50) NULL," & _
                 "AmtToWord nvarchar(500) NULL," & _
-                "LastUpdatedOn nvarchar(50) NULL" & _
+                "LastUpdatedOn nvarchar(50) NULL," & _
+                "ID bigint NOT NULL AUTO_INCREMENT ,PRIMARY KEY (`ID`)" & _
                 ")"
             RunSql(strSQL)
         End If
@@ -223,11 +224,11 @@ CheckTableTDS_Form16A_Error:
     End Sub
 
     ''' <summary>
-    ''' Adds an identity ID column to TDS_Form16A and makes it the primary key, on SQL Server only;
-    ''' the MySQL branch does nothing. It uses cnTPTDS directly and does not call
-    ''' CheckDatabaseConnection. On Error Resume Next lets each ALTER fail on its own without
-    ''' stopping the next one or showing a message, so calling this again on a table that already
-    ''' has the key passes silently.
+    ''' Adds an identity ID column to TDS_Form16A and makes it the primary key. On SQL Server it uses
+    ''' cnTPTDS directly and does not call CheckDatabaseConnection. On Error Resume Next lets each
+    ''' ALTER fail on its own without stopping the next one or showing a message, so calling this
+    ''' again on a table that already has the key passes silently. On MySQL it keys a table made
+    ''' before the CREATE held the ID; RunSql passes over the duplicate column of a keyed table.
     ''' </summary>
     Private Sub AddPrimaryKey()
         On Error Resume Next
@@ -249,6 +250,7 @@ CheckTableTDS_Form16A_Error:
             cmdToExecute.ExecuteNonQuery()
             cmdToExecute = Nothing
         Else
+            RunSql("Alter table TDS_Form16A Add COLUMN ID bigint NOT NULL AUTO_INCREMENT ,ADD PRIMARY KEY (`ID`)")
         End If
 
 

@@ -76,6 +76,7 @@ Public Class CertificateTests
     <Fact>
     Public Sub Form16A_GeneratedFromThe26QReturn()
         Dim no = NewAssessee()
+        Sql("Drop Table If Exists TDS_Form16A")
         Save26QQuarter()
         Dim where = Generate16A(no, "rad26Q", "26Q")
         Assert.True("7500" = CStr(Sql("Select TotalTaxDeducted From TDS_Form16A Where AssesseeNo=" & no & " And CertificateGeneratedFrom='26Q'")), String.Join(" | ", Ui.Messages))
@@ -89,6 +90,12 @@ Public Class CertificateTests
                End Sub)
         Assert.Equal(CStr(Sql("Select CertificateID From TDS_Form16A Where AssesseeNo=" & no & " And CertificateGeneratedFrom='26Q'")), Ui.Run(Function() Field(Of Control)(f, "lblCertificateID").Text))
         Assert.Equal("SUPPLIER ONE", Ui.Run(Function() Field(Of Control)(f, "txtDeducteeName").Text))
+        ' On the table the form makes, an edited address is saved over the certificate.
+        Ui.Run(Sub()
+                   Field(Of Control)(f, "txtDeducteeAddress").Text = "12 NEW ROAD PUNE"
+                   Click(f, "btnSave_Click")
+               End Sub)
+        Assert.True("12 NEW ROAD PUNE" = CStr(Sql("Select DeducteeAddress From TDS_Form16A Where AssesseeNo=" & no)), String.Join(" | ", Ui.Messages))
     End Sub
 
     <Fact>
