@@ -375,8 +375,8 @@ ErrPart:
             sprDetailsOfPerquisites_Sheet1.ClearRange(0, 2, sprDetailsOfPerquisites_Sheet1.RowCount, 3, True)
             sprDetailsOfPerquisites_Sheet1.ClearRange(0, 0, sprDetailsOfPerquisites_Sheet1.RowCount, 1, True)
         End If
-        ' Row index 19 is tinted after every load, whether the grid was bound or cleared.
-        sprDetailsOfPerquisites_Sheet1.Rows(19).BackColor = Color.FromArgb(195, 225, 255)
+        ' The total row (the second-last) is tinted after every load, bound or cleared.
+        sprDetailsOfPerquisites_Sheet1.Rows(sprDetailsOfPerquisites_Sheet1.RowCount - 2).BackColor = Color.FromArgb(195, 225, 255)
     End Sub
 
     Private Sub sprPerquisitesMaster_Advance(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.AdvanceEventArgs) Handles sprPerquisitesMaster.Advance

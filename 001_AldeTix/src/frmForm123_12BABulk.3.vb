@@ -64,21 +64,24 @@ Partial Public Class frmForm123_12BABulk
     Private Sub sprDetailsOfPerquisites_Sheet1_CellChanged(ByVal sender As System.Object, ByVal e As FarPoint.Win.Spread.SheetViewEventArgs) Handles sprDetailsOfPerquisites_Sheet1.CellChanged
         If e.Column = -1 Or e.Row = -1 Then Exit Sub
 
+        ' The total row is the second-last: row 20 of the designer's 22 ("Total value of
+        ' perquisites", below "Other benifits or amenities" at 19), row 19 of the 21 the fills save.
+        Dim intTotalRow As Integer = sprDetailsOfPerquisites_Sheet1.RowCount - 2
         Select Case e.Column
-            ' Only columns 2, 3 and 4 are totalled. Other columns can change without affecting row
-            ' 19.
+            ' Only columns 2, 3 and 4 are totalled. Other columns can change without affecting the
+            ' total row.
             Case 2, 3, 4
-                ' Row 19 holds the column totals. Only edits in rows 0 to 18 start a recount, so
-                ' writes into the total row never trigger one.
-                If e.Row >= 0 AndAlso e.Row <= 18 Then
+                ' Only edits in the rows above the total row start a recount, so writes into the
+                ' total row never trigger one.
+                If e.Row >= 0 AndAlso e.Row < intTotalRow Then
                     ' The total is cleared first because the loop adds into the cell itself.
                     ' Without this, each edit would add onto the old total.
-                    sprDetailsOfPerquisites_Sheet1.Cells(19, e.Column).Value = 0
-                    For i As Integer = 0 To 18
+                    sprDetailsOfPerquisites_Sheet1.Cells(intTotalRow, e.Column).Value = 0
+                    For i As Integer = 0 To intTotalRow - 1
                         ' Val turns blank or non-numeric cells into 0, so they add nothing.
-                        sprDetailsOfPerquisites_Sheet1.Cells(19, e.Column).Value = Val(sprDetailsOfPerquisites_Sheet1.Cells(19, e.Column).Value) + Val(sprDetailsOfPerquisites_Sheet1.Cells(i, e.Column).Value)
+                        sprDetailsOfPerquisites_Sheet1.Cells(intTotalRow, e.Column).Value = Val(sprDetailsOfPerquisites_Sheet1.Cells(intTotalRow, e.Column).Value) + Val(sprDetailsOfPerquisites_Sheet1.Cells(i, e.Column).Value)
                     Next
-                    sprDetailsOfPerquisites_Sheet1.Rows(19).BackColor = Color.FromArgb(195, 225, 255)
+                    sprDetailsOfPerquisites_Sheet1.Rows(intTotalRow).BackColor = Color.FromArgb(195, 225, 255)
                 End If
         End Select
 

@@ -647,6 +647,8 @@ Partial Public Class frmForm123_12BABulk
 
         ' Any error in this handler shows the message below and then leaves the handler.
         On Error GoTo Err_Line
+        ' The load puts the saved rows first: a LinkId in row 0 means there are saved rows to delete.
+        lngLinkId = Val(sprPerquisitesMaster_Sheet1.Cells(0, 0).Value)
         If MsgBox("Do you want to Delete the Row?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = vbYes Then
             If lngLinkId > 0 Then
                 CheckDatabaseConnection()

@@ -48,7 +48,9 @@ Public Class Form12BATests
                                spread.SetViewportLeftColumn(0, 0, col("Perq"))
                                Dim rect = CType(spread.GetType().GetMethod("CellRect", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(spread, New Object() {1, col("Perq")}), Drawing.Rectangle)
                                GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(spread, New Object() {New MouseEventArgs(MouseButtons.Left, 1, rect.X + 3, rect.Y + 3, 0)})
-                               Field(Of FarPoint.Win.Spread.SheetView)(f, "sprDetailsOfPerquisites_Sheet1").Cells(0, 2).Value = 40000
+                               Dim details = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprDetailsOfPerquisites_Sheet1")
+                               details.Cells(19, 2).Value = 5000
+                               details.Cells(0, 2).Value = 40000
                                Ctl(Of Button)(f, "btnDetailsSave").PerformClick()
                                Return sheet.Cells(1, col("Employee Designation")).Text & "|" & sheet.Cells(1, col("TDS")).Text
                            End Function)
@@ -56,6 +58,12 @@ Public Class Form12BATests
         Dim link = "(Select LinkId From TDS_Form123_12BABulkMaster Where AssesseeNo=" & no & " And PAN='AAAPS1234S')"
         Assert.Equal("CLERK|300000|5000", CStr(Sql("Select Concat(EmployeeDesignation, '|', IncomeSalary, '|', TDSSalary) From TDS_Form123_12BABulkMaster Where LinkId=" & link)))
         Assert.Equal("40000", CStr(Sql("Select Value From TDS_Form123_12BABulkDetails Where Prerequisite='Accomodation' And LinkID=" & link)))
+        ' Other benefits (row 19) stay as typed; the total of the perquisites goes to row 20.
+        Assert.Equal("5000|45000", CStr(Sql("Select Group_Concat(Value Order By SrNo Separator '|') From TDS_Form123_12BABulkDetails Where SrNo In (20, 21) And LinkID=" & link)))
+
+        ' Delete All Rows, answered Yes, empties the statement.
+        Ui.Run(Sub() Field(Of ToolStripMenuItem)(Deductor.Child("frmForm123_12BABulk"), "DeleteAllRowsToolStripMenuItem").PerformClick())
+        Assert.Equal("0", CStr(Sql("Select (Select Count(*) From TDS_Form123_12BABulkMaster Where AssesseeNo=" & no & ") + (Select Count(*) From TDS_Form123_12BABulkDetails Where AssesseeNo=" & no & ")")))
         Deductor.CloseChildren()
     End Sub
 
