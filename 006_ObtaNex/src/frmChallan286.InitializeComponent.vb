@@ -103,9 +103,12 @@ Partial Class frmChallan286
         Me.cboChallanList.Name = "cboChallanList"
         Me.btnClose.Text = "Close"
         Me.btnClose.Name = "btnClose"
-        Me.btnEPayment.Text = "EPayment"
+        Me.btnEPayment.Text = "e-Payment-IE"
+        Me.btnEPayment.AutoSize = True
         Me.btnEPayment.Name = "btnEPayment"
-        Me.btnPrintCheque.Text = "PrintCheque"
+        Me.btnPrintCheque.Text = "Print Cheque"
+        Me.btnPrintCheque.AutoSize = True
+        Me.btnPrintCheque.Visible = False
         Me.btnPrintCheque.Name = "btnPrintCheque"
         Me.btnDelete.Text = "Delete"
         Me.btnDelete.Name = "btnDelete"
@@ -129,9 +132,12 @@ Partial Class frmChallan286
         Me.Label36.Text = "Left Margin (mm)"
         Me.lblAssesseeNo.AutoSize = True
         Me.lblAssesseeNo.Name = "lblAssesseeNo"
+        Me.lblAssesseeNo.Visible = False
         Me.lblChallanID.AutoSize = True
         Me.lblChallanID.Name = "lblChallanID"
+        Me.lblChallanID.Visible = False
         Me.radOtherTaxes.Text = "OtherTaxes"
+        Me.radOtherTaxes.Visible = False
         Me.radOtherTaxes.AutoSize = True
         Me.radOtherTaxes.Name = "radOtherTaxes"
         Me.Label5.AutoSize = True
@@ -251,7 +257,8 @@ Partial Class frmChallan286
         Me.Label27.AutoSize = True
         Me.Label27.Name = "Label27"
         Me.Label27.Text = "Challan Date"
-        Me.btnEPaymentWeb.Text = "EPaymentWeb"
+        Me.btnEPaymentWeb.Text = "e-Payment Webbrowser"
+        Me.btnEPaymentWeb.AutoSize = True
         Me.btnEPaymentWeb.Name = "btnEPaymentWeb"
         Me.Label7.AutoSize = True
         Me.Label7.Name = "Label7"
@@ -259,9 +266,11 @@ Partial Class frmChallan286
         Me.txtPaymentBank.Name = "txtPaymentBank"
         Me.btnRefresh.Text = "Refresh"
         Me.btnRefresh.Name = "btnRefresh"
-        Me.btnBankMaster.Text = "BankMaster"
+        Me.btnBankMaster.Text = "Bank Branch Master"
+        Me.btnBankMaster.AutoSize = True
         Me.btnBankMaster.Name = "btnBankMaster"
-        Me.btnEPaymentChrome.Text = "EPaymentChrome"
+        Me.btnEPaymentChrome.Text = "e-Payment-Chrome"
+        Me.btnEPaymentChrome.AutoSize = True
         Me.btnEPaymentChrome.Name = "btnEPaymentChrome"
         Me.pnlLayout.Controls.AddRange(New System.Windows.Forms.Control() {Pair(Me.Label2, Me.txtPAN), Pair(Me.Label4, Me.cboAY), Pair(Me.Label5, Me.txtName), Pair(Me.Label8, Me.txtAddress1), Pair(Me.Label9, Me.txtAddress2), Pair(Me.Label10, Me.txtAddress3), Pair(Me.Label11, Me.txtAddress4), Pair(Me.Label17, Me.txtAddress5), Pair(Me.Label18, Me.txtPin), Pair(Me.Label31, Me.cboState), Pair(Me.Label12, Me.txtPhone), Pair(Me.Label13, Me.txtMobile), Pair(Me.Label14, Me.txtEmail),
             Pair(Me.Label6, Me.radCompany, Me.radOther), Me.radOtherTaxes, Pair(Me.Label19, Me.txtIncomeTax), Pair(Me.Label21, Me.txtSurcharge), Pair(Me.Label24, Me.txtPenalty), Pair(Me.Label26, Me.txtTotal),

@@ -462,6 +462,7 @@ Partial Class frmForm15CBNew
         Me.Label48.Text = "Print margins"
         Me.lblID.AutoSize = True
         Me.lblID.Name = "lblID"
+        Me.lblID.Visible = False
         Me.Panel1.Name = "Panel1"
         Me.btnSave.Text = "Save"
         Me.btnSave.Name = "btnSave"
@@ -482,8 +483,10 @@ Partial Class frmForm15CBNew
         Me.Label270.AutoSize = True
         Me.Label270.Name = "Label270"
         Me.Label270.Text = "Assessee No."
+        Me.Label270.Visible = False
         Me.lblAssesseeNo.AutoSize = True
         Me.lblAssesseeNo.Name = "lblAssesseeNo"
+        Me.lblAssesseeNo.Visible = False
         Me.cboPrefixRemitter.Items.AddRange(New Object() {"Mr", "Ms", "M/s"})
         Me.cboPrefixRemitter.Name = "cboPrefixRemitter"
         Me.Label50.AutoSize = True
@@ -626,21 +629,27 @@ Partial Class frmForm15CBNew
         Me.lnkInstruction.AutoSize = True
         Me.lnkInstruction.Name = "lnkInstruction"
         Me.lnkInstruction.Text = "Instructions for Form 15CA / 15CB"
-        Me.btnValidateData.Text = "ValidateData"
+        Me.btnValidateData.Text = "Validate Data"
+        Me.btnValidateData.AutoSize = True
         Me.btnValidateData.Name = "btnValidateData"
         Me.tab15CB.Size = New System.Drawing.Size(900, 40)
         Me.tab15CB.Name = "tab15CB"
         Me.TabPage1.Name = "TabPage1"
         Me.TabPage2.Name = "TabPage2"
-        Me.btnUploadForm.Text = "UploadForm"
+        Me.btnUploadForm.Text = "Upload Form"
+        Me.btnUploadForm.AutoSize = True
         Me.btnUploadForm.Name = "btnUploadForm"
-        Me.btnDSC.Text = "DSC"
+        Me.btnDSC.Text = "DSC Utility"
+        Me.btnDSC.AutoSize = True
         Me.btnDSC.Name = "btnDSC"
-        Me.btnValidateXml.Text = "ValidateXml"
+        Me.btnValidateXml.Text = "Validate XML"
+        Me.btnValidateXml.AutoSize = True
         Me.btnValidateXml.Name = "btnValidateXml"
-        Me.btnImportXML.Text = "ImportXML"
+        Me.btnImportXML.Text = "Import XML"
+        Me.btnImportXML.AutoSize = True
         Me.btnImportXML.Name = "btnImportXML"
-        Me.btnGenerateXML.Text = "GenerateXML"
+        Me.btnGenerateXML.Text = "Generate XML"
+        Me.btnGenerateXML.AutoSize = True
         Me.btnGenerateXML.Name = "btnGenerateXML"
         Me.cboAccountantName.Name = "cboAccountantName"
         Me.cboRBICode.Name = "cboRBICode"
@@ -661,9 +670,11 @@ Partial Class frmForm15CBNew
         Me.Label88.AutoSize = True
         Me.Label88.Name = "Label88"
         Me.Label88.Text = "State *"
-        Me.btnRefreshList.Text = "RefreshList"
+        Me.btnRefreshList.Text = "Refresh List"
+        Me.btnRefreshList.AutoSize = True
         Me.btnRefreshList.Name = "btnRefreshList"
-        Me.btnMaster.Text = "Master"
+        Me.btnMaster.Text = "Accountant Master"
+        Me.btnMaster.AutoSize = True
         Me.btnMaster.Name = "btnMaster"
         Me.sprValidation.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprValidation_Sheet1})
         Me.sprValidation.Size = New System.Drawing.Size(900, 220)
@@ -688,13 +699,16 @@ Partial Class frmForm15CBNew
         Me.Label93.Text = "Saved Form 15CB (Beneficiary)"
         Me.btnNew.Text = "New"
         Me.btnNew.Name = "btnNew"
-        Me.btnDeleteForm.Text = "DeleteForm"
+        Me.btnDeleteForm.Text = "Delete Form"
+        Me.btnDeleteForm.AutoSize = True
         Me.btnDeleteForm.Name = "btnDeleteForm"
         Me.txtAccountantState.Name = "txtAccountantState"
         Me.grpCAMaster.Name = "grpCAMaster"
-        Me.btnCancelCAMaster.Text = "CancelCAMaster"
+        Me.btnCancelCAMaster.Text = "Close Accountant Master"
+        Me.btnCancelCAMaster.AutoSize = True
         Me.btnCancelCAMaster.Name = "btnCancelCAMaster"
-        Me.btnSaveCAMaster.Text = "SaveCAMaster"
+        Me.btnSaveCAMaster.Text = "Save Accountant Master"
+        Me.btnSaveCAMaster.AutoSize = True
         Me.btnSaveCAMaster.Name = "btnSaveCAMaster"
         Me.sprCAMaster.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprCAMaster_Sheet1})
         Me.sprCAMaster.Size = New System.Drawing.Size(900, 220)

@@ -74,13 +74,17 @@ Partial Class frmForm15CC
         Me.SuspendLayout()
         Me.Panel1.Name = "Panel1"
         Me.Panel2.Name = "Panel2"
-        Me.btnImportXML.Text = "ImportXML"
+        Me.btnImportXML.Text = "Import XML"
+        Me.btnImportXML.AutoSize = True
         Me.btnImportXML.Name = "btnImportXML"
-        Me.btnValidateXml.Text = "ValidateXml"
+        Me.btnValidateXml.Text = "Validate XML"
+        Me.btnValidateXml.AutoSize = True
         Me.btnValidateXml.Name = "btnValidateXml"
-        Me.btnGenerateXML.Text = "GenerateXML"
+        Me.btnGenerateXML.Text = "Generate XML"
+        Me.btnGenerateXML.AutoSize = True
         Me.btnGenerateXML.Name = "btnGenerateXML"
-        Me.btnValidateData.Text = "ValidateData"
+        Me.btnValidateData.Text = "Validate Data"
+        Me.btnValidateData.AutoSize = True
         Me.btnValidateData.Name = "btnValidateData"
         Me.btnClose.Text = "Close"
         Me.btnClose.Name = "btnClose"
@@ -89,6 +93,7 @@ Partial Class frmForm15CC
         Me.btnSave.Text = "Save"
         Me.btnSave.Name = "btnSave"
         Me.lblAssesseeNo.AutoSize = True
+        Me.lblAssesseeNo.Visible = False
         Me.lblAssesseeNo.Name = "lblAssesseeNo"
         Me.cboQuarter.Items.AddRange(New Object() {"Q1", "Q2", "Q3", "Q4"})
         Me.cboQuarter.Name = "cboQuarter"
@@ -180,10 +185,10 @@ Partial Class frmForm15CC
         Me.txtflat.Name = "txtflat"
         Me.TabPage2.Name = "TabPage2"
         Me.sprChallan.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprChallan_Sheet1})
-        Me.sprChallan.Size = New System.Drawing.Size(900, 220)
+        Me.sprChallan.Size = New System.Drawing.Size(1100, 220)
         Me.sprChallan.Name = "sprChallan"
         Me.sprChallan_Sheet1.ColumnCount = 10
-        Me.sprChallan_Sheet1.Columns.Default.Width = 84.0!
+        Me.sprChallan_Sheet1.Columns.Default.Width = 80.0!
         Me.sprChallan_Sheet1.ColumnHeader.Rows.Get(0).Height = 48.0!
         Me.sprChallan_Sheet1.Columns.Get(0).Label = "Name of Remitter"
         Me.sprChallan_Sheet1.Columns.Get(1).Label = "PAN/TAN Available (Yes/No)"
@@ -195,6 +200,10 @@ Partial Class frmForm15CC
         Me.sprChallan_Sheet1.Columns.Get(7).Label = "Country of Remittance (Name-Code)"
         Me.sprChallan_Sheet1.Columns.Get(8).Label = "Purpose Code as per RBI"
         Me.sprChallan_Sheet1.Columns.Get(9).Label = "Acknowledgement No."
+        Me.sprChallan_Sheet1.Columns.Get(0).Width = 150.0!
+        Me.sprChallan_Sheet1.Columns.Get(3).Width = 150.0!
+        Me.sprChallan_Sheet1.Columns.Get(7).Width = 140.0!
+        Me.sprChallan_Sheet1.Columns.Get(9).Width = 120.0!
         Me.TabPage3.Name = "TabPage3"
         Me.sprValidation.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprValidation_Sheet1})
         Me.sprValidation.Size = New System.Drawing.Size(900, 220)

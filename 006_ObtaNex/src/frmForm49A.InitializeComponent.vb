@@ -557,7 +557,8 @@ Partial Class frmForm49A
         Me.Label77.AutoSize = True
         Me.Label77.Name = "Label77"
         Me.Label77.Text = "PIN Code"
-        Me.cmdRepAddFill1.Text = "RepAddFill1"
+        Me.cmdRepAddFill1.Text = "Fill RA Address from Assessee Index"
+        Me.cmdRepAddFill1.AutoSize = True
         Me.cmdRepAddFill1.Name = "cmdRepAddFill1"
         Me.Label78.AutoSize = True
         Me.Label78.Name = "Label78"
@@ -597,9 +598,12 @@ Partial Class frmForm49A
         Me.txtCapacity.Name = "txtCapacity"
         Me.lblID.AutoSize = True
         Me.lblID.Name = "lblID"
-        Me.cmdResAddFill1.Text = "ResAddFill1"
+        Me.lblID.Visible = False
+        Me.cmdResAddFill1.Text = "Fill Residence Address from Assessee Index"
+        Me.cmdResAddFill1.AutoSize = True
         Me.cmdResAddFill1.Name = "cmdResAddFill1"
-        Me.cmdOffAddFill1.Text = "OffAddFill1"
+        Me.cmdOffAddFill1.Text = "Fill Office Address from Assessee Index"
+        Me.cmdOffAddFill1.AutoSize = True
         Me.cmdOffAddFill1.Name = "cmdOffAddFill1"
         Me.Panel1.Name = "Panel1"
         Me.chkOldForm.Text = "Old Form"
@@ -622,25 +626,32 @@ Partial Class frmForm49A
         Me.btnPreview.Name = "btnPreview"
         Me.btnPrint.Text = "Print"
         Me.btnPrint.Name = "btnPrint"
-        Me.btnDeleteForm.Text = "DeleteForm"
+        Me.btnDeleteForm.Text = "Delete Form"
+        Me.btnDeleteForm.AutoSize = True
         Me.btnDeleteForm.Name = "btnDeleteForm"
-        Me.btnOnlineForm.Text = "OnlineForm"
+        Me.btnOnlineForm.Text = "Online Form"
+        Me.btnOnlineForm.AutoSize = True
         Me.btnOnlineForm.Name = "btnOnlineForm"
-        Me.btnAnnexureABC.Text = "AnnexureABC"
+        Me.btnAnnexureABC.Text = "Annexure A / B / C"
+        Me.btnAnnexureABC.AutoSize = True
         Me.btnAnnexureABC.Name = "btnAnnexureABC"
         Me.btnInstruction.Text = "Instruction"
         Me.btnInstruction.Name = "btnInstruction"
         Me.lblAssesseeNo.AutoSize = True
         Me.lblAssesseeNo.Name = "lblAssesseeNo"
+        Me.lblAssesseeNo.Visible = False
         Me.txtRepPO.Name = "txtRepPO"
         Me.txtOffPO.Name = "txtOffPO"
         Me.txtResPO.Name = "txtResPO"
         Me.grpAnnexure.Name = "grpAnnexure"
-        Me.btnPrintAnnexure.Text = "PrintAnnexure"
+        Me.btnPrintAnnexure.Text = "Print Annexure"
+        Me.btnPrintAnnexure.AutoSize = True
         Me.btnPrintAnnexure.Name = "btnPrintAnnexure"
-        Me.btnPreviewAnnexure.Text = "PreviewAnnexure"
+        Me.btnPreviewAnnexure.Text = "Preview Annexure"
+        Me.btnPreviewAnnexure.AutoSize = True
         Me.btnPreviewAnnexure.Name = "btnPreviewAnnexure"
-        Me.btnSaveAnnexure.Text = "SaveAnnexure"
+        Me.btnSaveAnnexure.Text = "Save Annexure"
+        Me.btnSaveAnnexure.AutoSize = True
         Me.btnSaveAnnexure.Name = "btnSaveAnnexure"
         Me.radC.Text = "Annexure C"
         Me.radC.AutoSize = True
@@ -651,7 +662,8 @@ Partial Class frmForm49A
         Me.radA.Text = "Annexure A"
         Me.radA.AutoSize = True
         Me.radA.Name = "radA"
-        Me.btnCloseAnnexure.Text = "CloseAnnexure"
+        Me.btnCloseAnnexure.Text = "Close Annexure"
+        Me.btnCloseAnnexure.AutoSize = True
         Me.btnCloseAnnexure.Name = "btnCloseAnnexure"
         Me.btnClose.Text = "Close"
         Me.btnClose.Name = "btnClose"
@@ -799,6 +811,7 @@ Partial Class frmForm49A
         Me.Check1.Text = "Check1"
         Me.Check1.AutoSize = True
         Me.Check1.Name = "Check1"
+        Me.Check1.Visible = False
         Me.txtFirstName.Name = "txtFirstName"
         Me.txtLastName.Name = "txtLastName"
         Me.Label17.AutoSize = True
@@ -834,6 +847,7 @@ Partial Class frmForm49A
         Me.Check2.Text = "Check2"
         Me.Check2.AutoSize = True
         Me.Check2.Name = "Check2"
+        Me.Check2.Visible = False
         Me.Label20.AutoSize = True
         Me.Label20.Name = "Label20"
         Me.Label20.Text = "If yes, Title"
@@ -1016,7 +1030,8 @@ Partial Class frmForm49A
         Me.Label111.AutoSize = True
         Me.Label111.Name = "Label111"
         Me.Label111.Text = "Annexure B:"
-        Me.btnFillFromAssesseeIndex.Text = "FillFromAssesseeIndex"
+        Me.btnFillFromAssesseeIndex.Text = "Fill from Assessee Index"
+        Me.btnFillFromAssesseeIndex.AutoSize = True
         Me.btnFillFromAssesseeIndex.Name = "btnFillFromAssesseeIndex"
         Me.txtAadharName.Name = "txtAadharName"
         Me.txtAadharId.Name = "txtAadharId"
@@ -1033,7 +1048,8 @@ Partial Class frmForm49A
         Me.chkPreprinted.Text = "Pre-printed Form"
         Me.chkPreprinted.AutoSize = True
         Me.chkPreprinted.Name = "chkPreprinted"
-        Me.btnBlankForm.Text = "BlankForm"
+        Me.btnBlankForm.Text = "Blank Form"
+        Me.btnBlankForm.AutoSize = True
         Me.btnBlankForm.Name = "btnBlankForm"
         Me.chkTransgender.Text = "Transgender"
         Me.chkTransgender.AutoSize = True
@@ -1051,7 +1067,7 @@ Partial Class frmForm49A
         Row(Me.Label3, Pair(Me.Label4, Me.txtAreaCode), Pair(Me.Label5, Me.txtAOType), Pair(Me.Label6, Me.txtRangeCode), Pair(Me.Label7, Me.txtAONo))
         Row(Pair(Me.Label12, Me.chkPrefix1, Me.chkPrefix2, Me.chkPrefix3, Me.chkPrefix4), Me.Check1, Pair(Me.Label13, Me.txtLastName), Pair(Me.Label14, Me.txtFirstName), Pair(Me.Label15, Me.txtMiddleName))
         Row(Pair(Me.Label18, Me.txtAbbreviation))
-        Row(Pair(Me.Label19, Me.chkOtherNameYes, Me.chkOtherNameNo), Me.Check2)
+        Row(Me.Check2, Pair(Me.Label19, Me.chkOtherNameYes, Me.chkOtherNameNo))
         Row(Pair(Me.Label20, Me.chkOtherPrefix1, Me.chkOtherPrefix2, Me.chkOtherPrefix3, Me.chkOtherPrefix4), Pair(Me.Label21, Me.txtOthLastName), Pair(Me.Label22, Me.txtOthFirstName), Pair(Me.Label23, Me.txtOthMiddleName))
         Row(Pair(Me.Label26, Me.chkSexMale, Me.chkSexFemale, Me.chkTransgender), Pair(Me.Label28, Me.mskDOB))
         Row(Pair(Me.Label146, Me.chkMotherIsSingleParentYes, Me.chkMotherIsSingleParentNo))
@@ -1070,7 +1086,7 @@ Partial Class frmForm49A
         Row(Pair(Me.Label71, Me.txtRepFlat), Pair(Me.Label72, Me.txtRepPremises), Pair(Me.Label73, Me.txtRepPO), Pair(Me.Label74, Me.txtRepTaluka), Pair(Me.Label75, Me.txtRepDist), Pair(Me.Label76, Me.txtRepState), Pair(Me.Label77, Me.txtRepPIN), Me.cmdRepAddFill1)
         Row(Me.Label79, Pair(Me.Label78, Me.cboProofIdentity), Pair(Me.Label80, Me.cboProofAddress), Pair(Me.Label81, Me.cboDOBProof))
         Row(Me.Label82, Pair(Me.Label83, Me.txtName), Pair(Me.Label85, Me.txtCapacity), Pair(Me.Label86, Me.txtPlace), Pair(Me.Label87, Me.mskVerifyDate))
-        Row(Me.btnNew, Me.btnSave, Me.btnPreview, Me.btnPrint, Me.btnDeleteForm, Me.btnOnlineForm, Me.btnInstruction, Me.btnBlankForm, Me.btnAnnexureABC, Me.btnClose, Me.lblID, Me.lblAssesseeNo)
+        Row(Me.lblID, Me.lblAssesseeNo, Me.btnNew, Me.btnSave, Me.btnPreview, Me.btnPrint, Me.btnDeleteForm, Me.btnOnlineForm, Me.btnInstruction, Me.btnBlankForm, Me.btnAnnexureABC, Me.btnClose)
         Row(Me.radA, Me.radB, Me.radC, Me.btnSaveAnnexure, Me.btnPreviewAnnexure, Me.btnPrintAnnexure, Me.btnCloseAnnexure)
         Row(Me.Label90, Pair(Me.Label91, Me.txtAVerName), Pair(Me.Label92, Me.txtAVFather), Pair(Me.Label94, Me.txtAName), Pair(Me.Label95, Me.txtAFatherName), Pair(Me.Label96, Me.mskADOB), Pair(Me.Label97, Me.txtAResAddress), Pair(Me.Label98, Me.txtAOfficeAddress), Pair(Me.Label99, Me.txtAPreviousName))
         Row(Me.Label100, Pair(Me.Label102, Me.txtAIssuerName), Pair(Me.Label103, Me.txtAIssuerDesignation), Pair(Me.Label104, Me.txtADepartment), Pair(Me.Label105, Me.txtAIDCardNo), Pair(Me.Label101, Me.txtAIssuerAddress), Pair(Me.Label106, Me.txtATelephone), Pair(Me.Label107, Me.txtAMobile), Pair(Me.Label109, Me.txtAPlace), Pair(Me.Label110, Me.mskADate))
