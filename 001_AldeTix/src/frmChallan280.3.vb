@@ -74,9 +74,9 @@ L1:
         strSQL = "Select BSRCODE,BankBranchName From TDS_ChallanBankMaster"
         tblBank = GetTable(strSQL)
         If tblBank.Rows.Count > 0 Then
-            cboPaymentBank.DataSource = tblBank
             cboPaymentBank.DisplayMember = "BankBranchName"
             cboPaymentBank.ValueMember = "BSRCODE"
+            cboPaymentBank.DataSource = tblBank
             ' Binding selects the first row, so the selection is cleared to leave no bank chosen.
             cboPaymentBank.SelectedIndex = -1
         End If

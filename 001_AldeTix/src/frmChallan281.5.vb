@@ -457,9 +457,9 @@ L1:
         dt = Connect.GetTable(strQuery)
         ' With an empty bank master the combo keeps its previous data source.
         If dt.Rows.Count > 0 Then
-            cboPaymentBank.DataSource = dt
             cboPaymentBank.DisplayMember = "BankBranchName"
             cboPaymentBank.ValueMember = "BSRCODE"
+            cboPaymentBank.DataSource = dt
             cboPaymentBank.SelectedIndex = -1
         End If
 L0:

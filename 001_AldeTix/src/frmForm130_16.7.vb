@@ -66,9 +66,9 @@ Partial Public Class frmForm130_16
     strSelect = strSelect & "  Order by DeducteeName"
     dt2 = GetTable(strSelect)
     If dt2.Rows.Count > 0 Then
-      cboCertificateList.DataSource = dt2
       cboCertificateList.DisplayMember = dt2.Columns("Name").ColumnName
       cboCertificateList.ValueMember = dt2.Columns("CertificateNo").ColumnName
+      cboCertificateList.DataSource = dt2
       cboCertificateList.SelectedIndex = -1
     End If
 

@@ -364,9 +364,9 @@ Err_Handler:
         dt = Connect.GetTable(strSQL)
 
         If dt.Rows.Count > 0 Then
-            cboCertificateList.DataSource = dt
             cboCertificateList.DisplayMember = "DeducteeName"
             cboCertificateList.ValueMember = "CertificateID"
+            cboCertificateList.DataSource = dt
             cboCertificateList.SelectedIndex = 0
         End If
 

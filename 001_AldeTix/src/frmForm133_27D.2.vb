@@ -319,9 +319,9 @@ ErrPart:
         tblSaved = GetTable(strSQL)
         ' The list is bound only when rows exist. Index 0 is the first deductee by name.
         If tblSaved.Rows.Count > 0 Then
-            cboCertificateList.DataSource = tblSaved
             cboCertificateList.DisplayMember = "DeducteeName"
             cboCertificateList.ValueMember = "CertificateID"
+            cboCertificateList.DataSource = tblSaved
             cboCertificateList.SelectedIndex = 0
         End If
 

@@ -567,9 +567,9 @@ L1:
         strSelectQry = "Select ID,SMSSubject From TDS_SMSMaster Order By SMSSubject"
         Dim tbLedger As DataTable = GetTable(strSelectQry)
         If tbLedger.Rows.Count > 0 Then
-            cboSubject.DataSource = tbLedger
             cboSubject.DisplayMember = "SMSSubject"
             cboSubject.ValueMember = "ID"
+            cboSubject.DataSource = tbLedger
             cboSubject.SelectedIndex = -1
         End If
 L0:

@@ -322,9 +322,9 @@ L1:
         ' The combo is rebound only when at least one row comes back. With no rows it keeps its
         ' previous DataSource and items.
         If dtTable.Rows.Count > 0 Then
-            cboPendingPAN.DataSource = dtTable
             cboPendingPAN.DisplayMember = "TAN"
             cboPendingPAN.ValueMember = "ID"
+            cboPendingPAN.DataSource = dtTable
             ' Selects the first record whenever the list has rows.
             cboPendingPAN.SelectedIndex = 0
         End If

@@ -100,9 +100,9 @@ ER:
         dtb = GetTable(strQuery)
         ' An empty table leaves the previous list and binding as they were.
         If dtb.Rows.Count > 0 Then
-            cboPaymentBank.DataSource = dtb
             cboPaymentBank.DisplayMember = "BankBranchName"
             cboPaymentBank.ValueMember = "BSRCODE"
+            cboPaymentBank.DataSource = dtb
 
             ' Binding selects the first row by itself, so the selection is cleared to leave no
             ' branch picked.

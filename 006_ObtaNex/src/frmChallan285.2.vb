@@ -100,9 +100,9 @@ out:
         dtCombo = GetTable(strSQL)
         ' With no rows, the combo is left unbound.
         If dtCombo.Rows.Count > 0 Then
-            cboPaymentBank.DataSource = dtCombo
             cboPaymentBank.DisplayMember = "BankBranchName"
             cboPaymentBank.ValueMember = "BSRCODE"
+            cboPaymentBank.DataSource = dtCombo
             ' Binding selects the first row, so the selection is cleared to leave no bank chosen.
             cboPaymentBank.SelectedIndex = -1
         End If

@@ -99,9 +99,9 @@ Err_Renamed:
         ' With no rows, cboPaymentBank is left as it was. If GetTable fails, the error path shows
         ' a message instead.
         If Dt.Rows.Count > 0 Then
-            cboPaymentBank.DataSource = Dt
             cboPaymentBank.DisplayMember = "BankBranchName"
             cboPaymentBank.ValueMember = "BSRCODE"
+            cboPaymentBank.DataSource = Dt
             ' Binding a data source selects the first row. Setting -1 leaves no bank preselected.
             cboPaymentBank.SelectedIndex = -1
         End If

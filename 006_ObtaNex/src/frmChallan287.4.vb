@@ -139,9 +139,9 @@ Partial Public Class frmChallan287
         ' When the master table has no rows, the combo keeps whatever list it had before.
         If adoRs.Rows.Count > 0 Then
 
-            cboPaymentBank.DataSource = adoRs
             cboPaymentBank.DisplayMember = "BankBranchName"
             cboPaymentBank.ValueMember = "BSRCODE"
+            cboPaymentBank.DataSource = adoRs
 
             ' Binding selects the first row, so the selection is cleared to avoid filling a bank
             ' that was not chosen.

@@ -547,9 +547,9 @@ L1:
         End If
         ' When nothing matches, the previous binding is left in place rather than cleared.
         If dTable.Rows.Count > 0 Then
-            cboList.DataSource = dTable
             cboList.DisplayMember = "BeneficiaryName"
             cboList.ValueMember = "ID"
+            cboList.DataSource = dTable
             ' Binding selects the first item by default. Setting -1 leaves nothing chosen until
             ' the user picks an entry.
             cboList.SelectedIndex = -1
@@ -578,9 +578,9 @@ L1:
         ' selection events while the list is being filled.
         blnFormLoad = True
         If dTable.Rows.Count > 0 Then
-            cboAccountantName.DataSource = dTable
             cboAccountantName.DisplayMember = "AccountantName"
             cboAccountantName.ValueMember = "ID"
+            cboAccountantName.DataSource = dTable
             cboAccountantName.SelectedIndex = -1
         End If
 L0:

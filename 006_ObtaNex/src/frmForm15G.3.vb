@@ -106,9 +106,9 @@ PROC_ERR:
 
 
         If Tbl.Rows.Count > 0 Then
-            Me.cboSavedList.DataSource = Tbl
             Me.cboSavedList.DisplayMember = Tbl.Columns("Name").ColumnName
             Me.cboSavedList.ValueMember = Tbl.Columns("ID").ColumnName
+            Me.cboSavedList.DataSource = Tbl
 
             ' Binding a data source selects the first item, so the selection is cleared to keep
             ' any declaration from loading.

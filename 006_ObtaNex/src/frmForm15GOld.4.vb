@@ -227,9 +227,9 @@ err1:
         ' When nothing is saved for this assessee, the combo keeps whatever DataSource it already
         ' had.
         If dtCombo.Rows.Count > 0 Then
-            cboSavedList.DataSource = dtCombo
             cboSavedList.DisplayMember = "Name"
             cboSavedList.ValueMember = "ID"
+            cboSavedList.DataSource = dtCombo
             ' Leaves nothing selected, so no declaration loads until the user picks one.
             cboSavedList.SelectedIndex = -1
         End If

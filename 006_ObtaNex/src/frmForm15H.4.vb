@@ -58,9 +58,9 @@ Partial Public Class frmForm15H
 
         ' With no saved rows the combo is not rebound, so it keeps whatever list it already had.
         If tb.Rows.Count > 0 Then
-            cbo15HSaved.DataSource = tb
             cbo15HSaved.DisplayMember = "Name"
             cbo15HSaved.ValueMember = "ID"
+            cbo15HSaved.DataSource = tb
             ' This reselects the entry whose ID, as text, equals strTempID. If none matches, the
             ' selection is not changed here.
             If strTempID <> "" Then
@@ -482,9 +482,9 @@ optDeductee_CheckedChanged_Error:
         tb = Connect.GetTable(strSql)
 
         If tb.Rows.Count > 0 Then
-            cbo15HNameOfAssessee.DataSource = tb
             cbo15HNameOfAssessee.DisplayMember = tb.Columns("Assessee_Name").ColumnName
             cbo15HNameOfAssessee.ValueMember = tb.Columns("AssesseeNo").ColumnName
+            cbo15HNameOfAssessee.DataSource = tb
             cbo15HNameOfAssessee.SelectedIndex = -1
         End If
 

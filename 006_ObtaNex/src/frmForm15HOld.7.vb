@@ -57,9 +57,9 @@ Partial Public Class frmForm15HOld
         ' When the assessee has no saved declarations, the combo keeps whatever data source it
         ' already had.
         If dtTemp.Rows.Count > 0 Then
-            cbo15HSaved.DataSource = dtTemp
             cbo15HSaved.DisplayMember = dtTemp.Columns("Name").ColumnName
             cbo15HSaved.ValueMember = dtTemp.Columns("ID").ColumnName
+            cbo15HSaved.DataSource = dtTemp
             ' Binding selects the first row by default; -1 leaves the list with nothing chosen.
             cbo15HSaved.SelectedIndex = -1
         End If
@@ -508,9 +508,9 @@ L1:     MsgBox("Error at frmForm15H : btnPrint_Click" & vbCrLf & Err.Description
         If dtTemp.Rows.Count > 0 Then
             ' Each entry shows the deductee name and is keyed by PAN. Because of Distinct, one
             ' name under two PANs appears twice.
-            cbo15HNameOfAssessee.DataSource = dtTemp
             cbo15HNameOfAssessee.DisplayMember = dtTemp.Columns("DeducteeName").ColumnName
             cbo15HNameOfAssessee.ValueMember = dtTemp.Columns("PAN").ColumnName
+            cbo15HNameOfAssessee.DataSource = dtTemp
             cbo15HNameOfAssessee.SelectedIndex = -1
         End If
 L0:     blnLoadList = False
@@ -542,9 +542,9 @@ L1:     MsgBox("Error at frmForm15H  : optDeductee_CheckedChanged " & vbCrLf & E
 
         dtTemp = GetTable(strSQL)
         If dtTemp.Rows.Count > 0 Then
-            cbo15HNameOfAssessee.DataSource = dtTemp
             cbo15HNameOfAssessee.DisplayMember = dtTemp.Columns("Assessee_Name").ColumnName
             cbo15HNameOfAssessee.ValueMember = dtTemp.Columns("AssesseeNo").ColumnName
+            cbo15HNameOfAssessee.DataSource = dtTemp
             cbo15HNameOfAssessee.SelectedIndex = -1
         End If
 L0:     blnLoadList = False

@@ -83,9 +83,9 @@ Partial Public Class frmForm16
         dt = GetTable(strSQL)
         ' The list is bound only when rows exist. Otherwise it stays unbound from the step above.
         If dt.Rows.Count > 0 Then
-            cboCertificateList.DataSource = dt
             cboCertificateList.DisplayMember = dt.Columns("Name").ColumnName
             cboCertificateList.ValueMember = dt.Columns("CertificateNo").ColumnName
+            cboCertificateList.DataSource = dt
             ' No certificate is preselected after binding.
             cboCertificateList.SelectedIndex = -1
         End If

@@ -38,9 +38,9 @@ Partial Public Class frmForm16TRACES
         End If
         rsList = GetTable(strSqlString)
         If rsList.Rows.Count > 0 Then
-            cboCertificateList.DataSource = rsList
             cboCertificateList.DisplayMember = rsList.Columns("Name").ColumnName
             cboCertificateList.ValueMember = rsList.Columns("CertificateNo").ColumnName
+            cboCertificateList.DataSource = rsList
             ' No certificate is preselected after binding.
             cboCertificateList.SelectedIndex = -1
 

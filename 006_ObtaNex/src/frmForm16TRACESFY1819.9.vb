@@ -35,9 +35,9 @@ Partial Public Class frmForm16TRACESFY1819
         End If
         rsTmp = GetTable(strSQL)
         If rsTmp.Rows.Count > 0 Then
-            cboCertificateList.DataSource = rsTmp
             cboCertificateList.DisplayMember = rsTmp.Columns.Item("Name").ColumnName
             cboCertificateList.ValueMember = rsTmp.Columns.Item("CertificateNo").ColumnName
+            cboCertificateList.DataSource = rsTmp
             ' Binding selects the first row, so the selection is cleared and no certificate starts
             ' out chosen.
             cboCertificateList.SelectedIndex = -1

@@ -291,9 +291,9 @@ ErrPart:
             End If
             DTDeduct = GetTable(strQry)
             If DTDeduct.Rows.Count > 0 Then
-                cboApplicant.DataSource = DTDeduct
                 cboApplicant.DisplayMember = DTDeduct.Columns("DeducteeName").ColumnName
                 cboApplicant.ValueMember = DTDeduct.Columns("PAN").ColumnName
+                cboApplicant.DataSource = DTDeduct
                 ' No entry is preselected after binding, so the user has to choose one.
                 cboApplicant.SelectedIndex = -1
             End If
@@ -308,9 +308,9 @@ ErrPart:
             End If
             DTDeduct = GetTable(strQry)
             If DTDeduct.Rows.Count > 0 Then
-                cboApplicant.DataSource = DTDeduct
                 cboApplicant.DisplayMember = DTDeduct.Columns("Assessee_Name").ColumnName
                 cboApplicant.ValueMember = DTDeduct.Columns("AssesseeNo").ColumnName
+                cboApplicant.DataSource = DTDeduct
                 ' No entry is preselected after binding, so the user has to choose one.
                 cboApplicant.SelectedIndex = -1
             End If

@@ -191,9 +191,9 @@ L1:
         ' With no rows, DataSource is left as it was, so the combo keeps whatever list it already
         ' had.
         If dt.Rows.Count > 0 Then
-            cbo27CSaved.DataSource = dt
             cbo27CSaved.DisplayMember = "Name"
             cbo27CSaved.ValueMember = "ID"
+            cbo27CSaved.DataSource = dt
             ' No saved declaration is selected after binding, so none is shown until the user
             ' picks one.
             cbo27CSaved.SelectedIndex = -1

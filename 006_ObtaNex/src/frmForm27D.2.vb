@@ -324,9 +324,9 @@ LoadBranchCombo_Error:
         tblList = GetTable(strSQL)
 
         If tblList.Rows.Count > 0 Then
-            cboCertificateList.DataSource = tblList
             cboCertificateList.DisplayMember = "DeducteeName"
             cboCertificateList.ValueMember = "CertificateID"
+            cboCertificateList.DataSource = tblList
             cboCertificateList.SelectedIndex = 0
         End If
 

@@ -708,9 +708,9 @@ L1:
         strSQL = "Select ID,CardName From TDS_Form49A where AssesseeNo=" & Val(lblAssesseeNo.Text).ToString & ""
         objDT = Connect.GetTable(strSQL)
         If objDT.Rows.Count > 0 Then
-            cboPendingPAN.DataSource = objDT
             cboPendingPAN.DisplayMember = objDT.Columns("CardName").ColumnName
             cboPendingPAN.ValueMember = objDT.Columns("ID").ColumnName
+            cboPendingPAN.DataSource = objDT
             cboPendingPAN.SelectedIndex = 0
         End If
     End Sub

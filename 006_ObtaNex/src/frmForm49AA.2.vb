@@ -544,11 +544,11 @@ PROC_ERR:
         dt = Connect.GetTable(sSql)
         ' When the assessee has no saved rows, the combo keeps whatever list it already had.
         If dt.Rows.Count > 0 Then
-            ' Binding and the SelectedIndex = 0 below raise SelectedIndexChanged, which loads the
-            ' first saved record into the form.
-            cboPendingPAN.DataSource = dt
+            ' Display and value members are set first, so the SelectedIndexChanged raised by binding
+            ' sees the entry's text and loads the first saved record into the form.
             cboPendingPAN.DisplayMember = "CardName"
             cboPendingPAN.ValueMember = "ID"
+            cboPendingPAN.DataSource = dt
             cboPendingPAN.SelectedIndex = 0
         End If
 PROC_EXIT:

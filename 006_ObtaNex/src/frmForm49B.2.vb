@@ -442,9 +442,9 @@ err_Renamed:
         ' With no rows for this assessee, the combo is left as it was, including any earlier
         ' DataSource.
         If tblTan.Rows.Count > 0 Then
-            cboPendingTAN.DataSource = tblTan
             cboPendingTAN.DisplayMember = "ApplicantName"
             cboPendingTAN.ValueMember = "ID"
+            cboPendingTAN.DataSource = tblTan
             cboPendingTAN.SelectedIndex = 0
         End If
     End Sub

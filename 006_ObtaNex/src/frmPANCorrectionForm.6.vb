@@ -114,9 +114,9 @@ L1:
 
         ' With no rows, the list keeps whatever data source and items it already had.
         If tblTDS.Rows.Count > 0 Then
-            cboPendingPAN.DataSource = tblTDS
             cboPendingPAN.DisplayMember = "NameOnPANCard"
             cboPendingPAN.ValueMember = "ID"
+            cboPendingPAN.DataSource = tblTDS
             ' This selects the first saved request, and the change handler loads it whenever the
             ' index actually changes.
             cboPendingPAN.SelectedIndex = 0

@@ -26,7 +26,8 @@ Public Class PanTanTests
         CloseForm(form)
     End Sub
 
-    ' On a new database (the form makes its table when it opens) 49A's first save is kept.
+    ' On a new database (the form makes its table when it opens) 49A's first save is kept, and
+    ' loaded when the form is opened again.
     <Fact>
     Public Sub Form49A_IsSavedTheFirstTime()
         Dim no = TheAssessee()
@@ -38,6 +39,10 @@ Public Class PanTanTests
                    Press(f, "btnSave")
                End Sub)
         Assert.True(Sql("Select AssesseeNo from TDS_Form49A where AssesseeNo=" & no & " and CardName='FIRST APPLICANT'") IsNot Nothing, String.Join(" | ", Ui.Messages))
+        CloseForm("frmForm49A")
+        ' Opened again, the one saved application is loaded.
+        f = OpenByMenu("PANFormToolStripMenuItem_Click", "frmForm49A")
+        Assert.Equal("FIRST APPLICANT", Ui.Run(Function() Field(Of Control)(f, "txtAbbreviation").Text))
         CloseForm("frmForm49A")
     End Sub
 
