@@ -868,18 +868,18 @@ Partial Public Class frmITR1
         lpdfContent.SetCharacterSpacing(0)
         ' Each group draws one dot for index 0, 1 or 2. Any other index, including -1 for nothing
         ' selected, draws nothing.
-        If cboEmployerCategory.SelectedIndex = 0 Then  'Employee
+        If cboEmployerCategory.SelectedIndex = 0 Then  'Govt
             lpdfContent.ShowTextAligned(Element.ALIGN_JUSTIFIED, W, 1467, 1712, 0)
-        ElseIf cboEmployerCategory.SelectedIndex = 1 Then 'Pension
+        ElseIf cboEmployerCategory.SelectedIndex = 1 Then 'PSU
             lpdfContent.ShowTextAligned(Element.ALIGN_JUSTIFIED, W, 1691, 1712, 0)
-        ElseIf cboEmployerCategory.SelectedIndex = 2 Then 'Family Pension
+        ElseIf cboEmployerCategory.SelectedIndex = 2 Then 'Others
             lpdfContent.ShowTextAligned(Element.ALIGN_JUSTIFIED, W, 1819, 1712, 0)
         End If
-        If cboTaxStatus.SelectedIndex = 0 Then  'Individual
+        If cboTaxStatus.SelectedIndex = 0 Then  'Tax Payable
             lpdfContent.ShowTextAligned(Element.ALIGN_JUSTIFIED, W, 303, 1668, 0)
-        ElseIf cboTaxStatus.SelectedIndex = 1 Then  'HUF
+        ElseIf cboTaxStatus.SelectedIndex = 1 Then  'Tax Refundable
             lpdfContent.ShowTextAligned(Element.ALIGN_JUSTIFIED, W, 547, 1668, 0)
-        ElseIf cboTaxStatus.SelectedIndex = 2 Then  'Others
+        ElseIf cboTaxStatus.SelectedIndex = 2 Then  'Nil Tax Balance
             lpdfContent.ShowTextAligned(Element.ALIGN_JUSTIFIED, W, 747, 1668, 0)
         End If
 

@@ -291,6 +291,7 @@ Partial Class frmITR1
         Me.Label35.AutoSize = True
         Me.Label35.Name = "Label35"
         Me.Label35.Text = "Aadhaar Number"
+        Me.cboAadhaar.Items.AddRange(New Object() {"Yes", "No"})
         Me.cboAadhaar.Name = "cboAadhaar"
         Me.Label34.AutoSize = True
         Me.Label34.Name = "Label34"
@@ -491,6 +492,15 @@ Partial Class frmITR1
         Me.sprBA_Sheet1.Columns.Get(7).Label = "Refund to this Account"
         Me.sprBA_Sheet1.Columns.Get(0).Visible = False
         Me.sprBA_Sheet1.Columns.Get(7).CellType = New FarPoint.Win.Spread.CellType.CheckBoxCellType()
+        Me.sprBA_Sheet1.Columns.Get(4).CellType = New FarPoint.Win.Spread.CellType.TextCellType()
+        ' Each column wide enough for its heading and its values.
+        Me.sprBA_Sheet1.Columns.Get(1).Width = 85.0!
+        Me.sprBA_Sheet1.Columns.Get(2).Width = 150.0!
+        Me.sprBA_Sheet1.Columns.Get(3).Width = 145.0!
+        Me.sprBA_Sheet1.Columns.Get(4).Width = 125.0!
+        Me.sprBA_Sheet1.Columns.Get(5).Width = 100.0!
+        Me.sprBA_Sheet1.Columns.Get(6).Width = 100.0!
+        Me.sprBA_Sheet1.Columns.Get(7).Width = 135.0!
         Me.txtTRPAmtPaid.Name = "txtTRPAmtPaid"
         Me.Label115.AutoSize = True
         Me.Label115.Name = "Label115"
@@ -542,7 +552,8 @@ Partial Class frmITR1
         Me.Label122.AutoSize = True
         Me.Label122.Name = "Label122"
         Me.Label122.Text = "Total TDS Claimed (other than Salary)"
-        Me.btnFillFromMaster.Text = "FillFromMaster"
+        Me.btnFillFromMaster.Text = "Fill from Master"
+        Me.btnFillFromMaster.AutoSize = True
         Me.btnFillFromMaster.Name = "btnFillFromMaster"
         Me.txtOtherExempt.Name = "txtOtherExempt"
         Me.Label124.AutoSize = True
@@ -652,10 +663,10 @@ Partial Class frmITR1
         Me.Label40.AutoSize = True
         Me.Label40.Name = "Label40"
         Me.txtHPIncome.Name = "txtHPIncome"
-        Me.radLetOut.Text = "LetOut"
+        Me.radLetOut.Text = "Let Out"
         Me.radLetOut.AutoSize = True
         Me.radLetOut.Name = "radLetOut"
-        Me.radSelfOccupied.Text = "SelfOccupied"
+        Me.radSelfOccupied.Text = "Self Occupied"
         Me.radSelfOccupied.AutoSize = True
         Me.radSelfOccupied.Name = "radSelfOccupied"
         Me.Label39.AutoSize = True
@@ -673,11 +684,13 @@ Partial Class frmITR1
         Me.btnSave.Name = "btnSave"
         Me.btnPreview.Text = "Preview"
         Me.btnPreview.Name = "btnPreview"
-        Me.btnNonEReturnAck.Text = "NonEReturnAck"
+        Me.btnNonEReturnAck.Text = "ITR-V (Acknowledgement)"
+        Me.btnNonEReturnAck.AutoSize = True
         Me.btnNonEReturnAck.Name = "btnNonEReturnAck"
         Me.btnClose.Text = "Close"
         Me.btnClose.Name = "btnClose"
         Me.lblAssesseeNo.AutoSize = True
+        Me.lblAssesseeNo.Visible = False
         Me.lblAssesseeNo.Name = "lblAssesseeNo"
         Me.lblAY.AutoSize = True
         Me.lblAY.Name = "lblAY"
@@ -747,10 +760,12 @@ Partial Class frmITR1
         Me.Label5.Text = "First Name"
         Me.Label27.AutoSize = True
         Me.Label27.Name = "Label27"
+        Me.cboTaxStatus.Items.AddRange(New Object() {"Tax Payable", "Tax Refundable", "Nil Tax Balance"})
         Me.cboTaxStatus.Name = "cboTaxStatus"
         Me.Label26.AutoSize = True
         Me.Label26.Name = "Label26"
         Me.Label26.Text = "Tax Status"
+        Me.cboEmployerCategory.Items.AddRange(New Object() {"Govt", "PSU", "Others"})
         Me.cboEmployerCategory.Name = "cboEmployerCategory"
         Me.Label24.AutoSize = True
         Me.Label24.Name = "Label24"
@@ -780,7 +795,9 @@ Partial Class frmITR1
         Me.Label18.AutoSize = True
         Me.Label18.Name = "Label18"
         Me.Label18.Text = "Country"
+        Me.cboState.Items.AddRange(New Object() {"ANDAMAN AND NICOBAR ISLANDS", "ANDHRA PRADESH", "ARUNACHAL PRADESH", "ASSAM", "BIHAR", "CHANDIGARH", "DADRA AND NAGAR HAVELI", "DAMAN AND DIU", "DELHI", "GOA", "GUJARAT", "HARYANA", "HIMACHAL PRADESH", "JAMMU AND KASHMIR", "KARNATAKA", "KERALA", "LADAKH", "LAKHSWADEEP", "MADHYA PRADESH", "MAHARASHTRA", "MANIPUR", "MEGHALAYA", "MIZORAM", "NAGALAND", "ORISSA", "PONDICHERRY", "PUNJAB", "RAJASTHAN", "SIKKIM", "TAMILNADU", "TELANGANA", "TRIPURA", "UTTAR PRADESH", "WEST BENGAL", "CHHATISHGARH", "UTTARAKHAND", "JHARKHAND", "ODISHA"})
         Me.cboState.Name = "cboState"
+        Me.cbo5A.Items.AddRange(New Object() {"Yes", "No"})
         Me.cbo5A.Name = "cbo5A"
         Me.Label29.AutoSize = True
         Me.Label29.Name = "Label29"

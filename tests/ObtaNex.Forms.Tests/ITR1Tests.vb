@@ -1,6 +1,7 @@
 ' Job 6 (ITR-1): the return from its menu item (AY 2016-17) for an individual assessee: filled and
-' previewed as a PDF written on the blank form, every page it writes merged; from the AY 2015-16
-' item, the refund tick is printed for the one bank account whose Refund box is ticked.
+' previewed as a PDF written on the blank form, every page it writes merged, the employer category
+' chosen ticked; from the AY 2015-16 item, the refund tick is printed for the one bank account whose
+' Refund box is ticked.
 Public Class ITR1Tests
     <Fact>
     Public Sub Return_IsPreviewedAsPdf()
@@ -12,12 +13,14 @@ Public Class ITR1Tests
                    SetText(f, "txtFirstName", "Ramesh")
                    SetText(f, "txtLastName", "Filer")
                    SetText(f, "txtPAN", "ABCPF1234K")
+                   SetText(f, "cboEmployerCategory", "PSU")
                    Field(Of FarPoint.Win.Spread.SheetView)(f, "sprTCS_Sheet1").Cells(0, 1).Text = "PNET22222C"
                    Click(f, "btnPreview_Click")
                End Sub)
         Assert.True(File.Exists(pdf), "no PDF; messages: " & String.Join(" | ", Ui.Messages))
         Using doc = UglyToad.PdfPig.PdfDocument.Open(pdf)
             Assert.Contains("RAMESH", doc.GetPage(1).Text)
+            Assert.Contains(doc.GetPage(1).GetImages(), Function(i) Math.Round(i.Bounds.Left) = 488 AndAlso Math.Round(i.Bounds.Bottom) = 580)
             Assert.Equal(4, doc.NumberOfPages)
             Assert.Contains("PNET22222C", doc.GetPage(3).Text)
         End Using
@@ -38,9 +41,10 @@ Public Class ITR1Tests
     End Sub
 End Class
 
-' Job 6 (ITR-1): a bank account (IFSC code, bank and account number in their columns), the salary TDS
-' schedule (each employer's TAN in its column), two taxes-paid rows (BSR code and challan number with
-' their leading zeros) and two TCS rows are kept by Save and come back when the return is opened again.
+' Job 6 (ITR-1): a state typed, an employer category chosen, a bank account (IFSC code, bank and
+' account number with its leading zeros in their columns), the salary TDS schedule (each employer's
+' TAN in its column), two taxes-paid rows (BSR code and challan number with their leading zeros) and
+' two TCS rows are kept by Save and come back when the return is opened again.
 Public Class ITR1ScheduleTests
     <Fact>
     Public Sub Schedules_AreKept()
@@ -57,10 +61,12 @@ Public Class ITR1ScheduleTests
                        tcs.Cells(r, 1).Text = "PNET1111" & r & "B" : tcs.Cells(r, 2).Text = "Collector " & r : tcs.Cells(r, 3).Value = 700 : tcs.Cells(r, 4).Value = 600 + r : tcs.Cells(r, 5).Value = 100
                    Next
                    Dim ba = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprBA_Sheet1")
-                   ba.Cells(0, 1).Text = "SBIN0001234" : ba.Cells(0, 2).Text = "State Bank" : ba.Cells(0, 4).Text = "11112222"
+                   ba.Cells(0, 1).Text = "SBIN0001234" : ba.Cells(0, 2).Text = "State Bank" : ba.Cells(0, 4).Text = "001101556677"
+                   SetText(f, "cboState", "KARNATAKA")
+                   SetText(f, "cboEmployerCategory", "PSU")
                    Press(f, "btnSave")
                End Sub)
-        Assert.Equal("SBIN0001234|State Bank|11112222", CStr(Sql("Select Concat(IFSCCode,'|',BankName,'|',AccountNo) from TDS_ITRScheduleBA where AssesseeNo=" & no)))
+        Assert.Equal("SBIN0001234|State Bank|001101556677", CStr(Sql("Select Concat(IFSCCode,'|',BankName,'|',AccountNo) from TDS_ITRScheduleBA where AssesseeNo=" & no)))
         Assert.Equal(2L, CLng(Sql("Select count(*) from TDS_ITRScheduleTDS1 where AssesseeNo=" & no & " and TAN in ('PNEA11111B','PNEA22222C')")))
         CloseForm("frmITR1")
         f = OpenByMenu("ToolStripMenuItem9_Click", "frmITR1")
@@ -72,6 +78,7 @@ Public Class ITR1ScheduleTests
                    Dim tcs = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprTCS_Sheet1")
                    Assert.Equal({"0002340", "00121", "PNET11110B", "Collector 1"}, {it.Cells(0, 2).Text, it.Cells(1, 4).Text, tcs.Cells(0, 1).Text, tcs.Cells(1, 2).Text})
                    Assert.Equal({"2001", "1201"}, {Field(Of Control)(f, "txtAdvTotal").Text, Field(Of Control)(f, "txtTotalTCS").Text})
+                   Assert.Equal({"KARNATAKA", "PSU"}, {Field(Of Control)(f, "cboState").Text, Field(Of Control)(f, "cboEmployerCategory").Text})
                End Sub)
         Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error"))
         CloseForm("frmITR1")
