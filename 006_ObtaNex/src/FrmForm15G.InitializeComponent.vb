@@ -237,13 +237,15 @@ Partial Class FrmForm15G
         Me.Label88.Text = "Top Margin (mm)"
         Me.lblAssesseeNo.AutoSize = True
         Me.lblAssesseeNo.Name = "lblAssesseeNo"
+        Me.lblAssesseeNo.Visible = False
         Me.lblFY.AutoSize = True
         Me.lblFY.Name = "lblFY"
         Me.btnNew.Text = "New"
         Me.btnNew.Name = "btnNew"
         Me.btnClose.Text = "Close"
         Me.btnClose.Name = "btnClose"
-        Me.btnDeleteForm.Text = "DeleteForm"
+        Me.btnDeleteForm.Text = "Delete Form"
+        Me.btnDeleteForm.AutoSize = True
         Me.btnDeleteForm.Name = "btnDeleteForm"
         Me.btnPrint.Text = "Print"
         Me.btnPrint.Name = "btnPrint"
@@ -289,7 +291,7 @@ Partial Class FrmForm15G
         Me.Label3.AutoSize = True
         Me.Label3.Name = "Label3"
         Me.Label3.Text = "Fill Declarant from"
-        Me.chkPrintSchedule.Text = "PrintSchedule"
+        Me.chkPrintSchedule.Text = "Print only those schedules in which data is present"
         Me.chkPrintSchedule.AutoSize = True
         Me.chkPrintSchedule.Name = "chkPrintSchedule"
         Me.chkCorporate.Text = "Corporate"
@@ -299,10 +301,10 @@ Partial Class FrmForm15G
         Me.Label4.Name = "Label4"
         Me.Label4.Text = "Saved Declaration"
         Me.cboSavedList.Name = "cboSavedList"
-        Me.optDeducteDetails.Text = "DeducteDetails"
+        Me.optDeducteDetails.Text = "Deductee List"
         Me.optDeducteDetails.AutoSize = True
         Me.optDeducteDetails.Name = "optDeducteDetails"
-        Me.optAssesseeIndex.Text = "AssesseeIndex"
+        Me.optAssesseeIndex.Text = "Client List"
         Me.optAssesseeIndex.AutoSize = True
         Me.optAssesseeIndex.Name = "optAssesseeIndex"
         Me.tab15G.Size = New System.Drawing.Size(900, 40)
@@ -437,6 +439,7 @@ Partial Class FrmForm15G
         Me.CheckBox1.Text = "CheckBox1"
         Me.CheckBox1.AutoSize = True
         Me.CheckBox1.Name = "CheckBox1"
+        Me.CheckBox1.Visible = False
         Me.Label33.AutoSize = True
         Me.Label33.Name = "Label33"
         Me.Label31.AutoSize = True

@@ -238,14 +238,19 @@ Partial Class FrmForm15GOld
         Me.Label32.Name = "Label32"
         Me.Label37.AutoSize = True
         Me.Label37.Name = "Label37"
+        Me.Label37.Text = "Schedule V: Details of withdrawal made from National Savings Scheme"
         Me.Label36.AutoSize = True
         Me.Label36.Name = "Label36"
+        Me.Label36.Text = "Schedule IV: Details of mutual fund units held in the name of the declarant and beneficially owned by him"
         Me.Label35.AutoSize = True
         Me.Label35.Name = "Label35"
+        Me.Label35.Text = "Schedule III: Details of sums given by the declarant on interest"
         Me.Label34.AutoSize = True
         Me.Label34.Name = "Label34"
+        Me.Label34.Text = "Schedule II: Details of securities held in the name of the declarant and beneficially owned by him"
         Me.Label33.AutoSize = True
         Me.Label33.Name = "Label33"
+        Me.Label33.Text = "Schedule I: Details of shares which stand in the name of the declarant and are beneficially owned by him"
         Me.cboSchedule.Items.AddRange(New Object() {"Schedule I", "Schedule II", "Schedule III", "Schedule IV", "Schedule V"})
         Me.cboSchedule.Name = "cboSchedule"
         Me.Label38.AutoSize = True
@@ -267,7 +272,8 @@ Partial Class FrmForm15GOld
         Me.Label39.Name = "Label39"
         Me.Label39.Text = "Schedule I total face value"
         Me.txtFaceValueTotal.Name = "txtFaceValueTotal"
-        Me.cmdPrintSchedule1.Text = "PrintSchedule1"
+        Me.cmdPrintSchedule1.Text = "Print Schedule I"
+        Me.cmdPrintSchedule1.AutoSize = True
         Me.cmdPrintSchedule1.Name = "cmdPrintSchedule1"
         Me.GroupBox2.Name = "GroupBox2"
         Me.txtName.Name = "txtName"
@@ -398,7 +404,8 @@ Partial Class FrmForm15GOld
         Me.txtDateofIncomecredited.Name = "txtDateofIncomecredited"
         Me.frScheduleIII.Name = "frScheduleIII"
         Me.txtSumsAmtTotal.Name = "txtSumsAmtTotal"
-        Me.cmdPrintSchedule3.Text = "PrintSchedule3"
+        Me.cmdPrintSchedule3.Text = "Print Schedule III"
+        Me.cmdPrintSchedule3.AutoSize = True
         Me.cmdPrintSchedule3.Name = "cmdPrintSchedule3"
         Me.Label71.AutoSize = True
         Me.Label71.Name = "Label71"
@@ -418,7 +425,8 @@ Partial Class FrmForm15GOld
         Me.Label77.Name = "Label77"
         Me.frScheduleIV.Name = "frScheduleIV"
         Me.txtUnitsIncomeTotal.Name = "txtUnitsIncomeTotal"
-        Me.cmdPrintSchedule4.Text = "PrintSchedule4"
+        Me.cmdPrintSchedule4.Text = "Print Schedule IV"
+        Me.cmdPrintSchedule4.AutoSize = True
         Me.cmdPrintSchedule4.Name = "cmdPrintSchedule4"
         Me.Label78.AutoSize = True
         Me.Label78.Name = "Label78"
@@ -436,7 +444,8 @@ Partial Class FrmForm15GOld
         Me.sprUnits_Sheet1.Columns.Get(5).Visible = False
         Me.frScheduleII.Name = "frScheduleII"
         Me.txtSecuritiesAmtTotal.Name = "txtSecuritiesAmtTotal"
-        Me.cmdPrintSchedule2.Text = "PrintSchedule2"
+        Me.cmdPrintSchedule2.Text = "Print Schedule II"
+        Me.cmdPrintSchedule2.AutoSize = True
         Me.cmdPrintSchedule2.Name = "cmdPrintSchedule2"
         Me.Label79.AutoSize = True
         Me.Label79.Name = "Label79"
@@ -466,7 +475,8 @@ Partial Class FrmForm15GOld
         Me.SprAccount_Sheet1.Columns.Get(2).Label = "Amount of Withdrawal"
         Me.SprAccount_Sheet1.Columns.Get(3).Visible = False
         Me.txtAccountsAmtTotal.Name = "txtAccountsAmtTotal"
-        Me.cmdPrintSchedule5.Text = "PrintSchedule5"
+        Me.cmdPrintSchedule5.Text = "Print Schedule V"
+        Me.cmdPrintSchedule5.AutoSize = True
         Me.cmdPrintSchedule5.Name = "cmdPrintSchedule5"
         Me.lblID.AutoSize = True
         Me.lblID.Name = "lblID"
@@ -482,6 +492,7 @@ Partial Class FrmForm15GOld
         Me.Label88.Text = "Left Margin (mm)"
         Me.lblAssesseeNo.AutoSize = True
         Me.lblAssesseeNo.Name = "lblAssesseeNo"
+        Me.lblAssesseeNo.Visible = False
         Me.lblFY.AutoSize = True
         Me.lblFY.Name = "lblFY"
         Me.Label1.AutoSize = True
@@ -493,7 +504,7 @@ Partial Class FrmForm15GOld
         Me.Label3.AutoSize = True
         Me.Label3.Name = "Label3"
         Me.Label3.Text = "Fill Declarant From"
-        Me.chkPrintSchedule.Text = "PrintSchedule"
+        Me.chkPrintSchedule.Text = "Print only those schedules in which data is present"
         Me.chkPrintSchedule.AutoSize = True
         Me.chkPrintSchedule.Name = "chkPrintSchedule"
         Me.chkCorporate.Text = "Corporate"
@@ -612,7 +623,8 @@ Partial Class FrmForm15GOld
         Me.btnNew.Name = "btnNew"
         Me.btnClose.Text = "Close"
         Me.btnClose.Name = "btnClose"
-        Me.btnDeleteForm.Text = "DeleteForm"
+        Me.btnDeleteForm.Text = "Delete Form"
+        Me.btnDeleteForm.AutoSize = True
         Me.btnDeleteForm.Name = "btnDeleteForm"
         Me.btnPrint.Text = "Print"
         Me.btnPrint.Name = "btnPrint"
@@ -632,14 +644,18 @@ Partial Class FrmForm15GOld
         Me.tab15G.Controls.Add(Me.TabPage1)
         Me.tab15G.Controls.Add(Me.TabPage2)
         Me.tab15G.Controls.Add(Me.TabPage3)
+        ' Each schedule's title stands over its grid, its total and print button under it, each on a
+        ' line of its own.
+        Dim pick = Pair(Me.Label38, Me.cboSchedule)
         Me.pnlLayout.Controls.AddRange(New System.Windows.Forms.Control() {Pair(Me.Label4, Me.cboSavedList), Pair(Me.Label3, Me.optAssesseeIndex, Me.optDeducteDetails, Me.cboNameOfAssessee), Me.chkCorporate, Pair(Me.Label1, Me.lblAY), Pair(Me.Label106, Me.lblFY), Me.lblAssesseeNo, Me.lblID, Me.tab15G,
             Pair(Me.Label2, Me.txtNameOfAssessee), Pair(Me.Label5, Me.txtPAN), Pair(Me.Label9, Me.txtFlat), Pair(Me.Label20, Me.txtPremises), Pair(Me.Label21, Me.txtRoad), Pair(Me.Label8, Me.txtArea), Pair(Me.Label18, Me.txtCity), Pair(Me.Label14, Me.cmbState), Pair(Me.Label6, Me.txtPIN), Pair(Me.Label10, Me.txtEmail), Pair(Me.Label16, Me.txtSTD), Pair(Me.Label19, Me.txtTelephone), Pair(Me.Label17, Me.txtMobile), Pair(Me.Label7, Me.cmbStatus), Pair(Me.Label22, Me.txtresi), Pair(Me.Label12, Me.txtNameOfBusiness), Pair(Me.Label13, Me.txtWard), Pair(Me.Label15, Me.txtLastAssessement),
             Pair(Me.Label28, Me.txtAOCode, Me.txtAOType, Me.txtRangeCode, Me.txtAONo), Pair(Me.Label11, Me.txtPresentWard), Pair(Me.Label29, Me.txtPAOCode, Me.txtPAOType, Me.txtPRangeCode, Me.txtPAONo), Pair(Me.Label30, Me.txtJurisdictional), Pair(Me.Label27, Me.txtEstimatedTotalIncomeFromSources), Me.chkShedule1, Me.chkShedule2, Me.chkShedule3, Me.chkShedule4, Me.chkShedule5, Pair(Me.Label31, Me.txtETotalIncome),
-            Pair(Me.Label38, Me.cboSchedule), Me.sprShares, Pair(Me.Label39, Me.txtFaceValueTotal), Me.cmdPrintSchedule1, Me.sprSecurities, Pair(Me.Label79, Me.txtSecuritiesAmtTotal), Me.cmdPrintSchedule2, Me.sprSums, Pair(Me.Label71, Me.txtSumsAmtTotal), Me.cmdPrintSchedule3, Me.sprUnits, Pair(Me.Label78, Me.txtUnitsIncomeTotal), Me.cmdPrintSchedule4, Me.SprAccount, Pair(Me.Label80, Me.txtAccountsAmtTotal), Me.cmdPrintSchedule5, Me.chkPrintSchedule,
+            pick, Me.Label33, Me.sprShares, Pair(Me.Label39, Me.txtFaceValueTotal), Me.cmdPrintSchedule1, Me.Label34, Me.sprSecurities, Pair(Me.Label79, Me.txtSecuritiesAmtTotal), Me.cmdPrintSchedule2, Me.Label35, Me.sprSums, Pair(Me.Label71, Me.txtSumsAmtTotal), Me.cmdPrintSchedule3, Me.Label36, Me.sprUnits, Pair(Me.Label78, Me.txtUnitsIncomeTotal), Me.cmdPrintSchedule4, Me.Label37, Me.SprAccount, Pair(Me.Label80, Me.txtAccountsAmtTotal), Me.cmdPrintSchedule5, Me.chkPrintSchedule,
             Pair(Me.Label40, Me.txtName), Pair(Me.Label45, Me.txtEndingYear), Pair(Me.Label46, Me.txtAssessementyearD), Pair(Me.Label47, Me.txtPreviousyear), Pair(Me.Label48, Me.txtAssessementYear2), Pair(Me.Label101, Me.txtplace), Pair(Me.Label102, Me.txtDate),
             Pair(Me.Label50, Me.txtNameOfPerson), Pair(Me.Label55, Me.txtPanOfPerson), Pair(Me.Label51, Me.txtAddress), Pair(Me.Label58, Me.txtTANOfPerson), Pair(Me.Label54, Me.txtEmail2), Pair(Me.Label59, Me.txtSTD2), Pair(Me.Label60, Me.txtTelephone2), Pair(Me.Label56, Me.txtmobile2), Pair(Me.Label52, Me.cmbStatus2), Pair(Me.Label61, Me.txtDateofdeclaration), Pair(Me.Label57, Me.txtperiod), Pair(Me.Label53, Me.txtAmountOfIncome),
             Pair(Me.Label62, Me.txtDateofIncomecredited), Pair(Me.Label63, Me.txtdateofdeclaration2), Pair(Me.Label64, Me.txtaccountnumber), Pair(Me.Label65, Me.txtcom2), Pair(Me.Label66, Me.txtplace2), Pair(Me.Label67, Me.txtDate2), Pair(Me.Label88, Me.txtLeft), Pair(Me.Label81, Me.txtTop), Me.btnNew, Me.btnSave, Me.btnPreview, Me.btnPrint, Me.btnDeleteForm, Me.btnClose,
-            Me.Label32, Me.Label37, Me.Label36, Me.Label35, Me.Label34, Me.Label33, Me.Label44, Me.Label43, Me.Label42, Me.Label41, Me.Label49, Me.Label75, Me.Label74, Me.Label73, Me.Label72, Me.Label70, Me.Label69, Me.Label68, Me.Label76, Me.Label77, Me.Label23, Me.Label24, Me.Label25, Me.Label26, Me.Label82})
+            Me.Label32, Me.Label44, Me.Label43, Me.Label42, Me.Label41, Me.Label49, Me.Label75, Me.Label74, Me.Label73, Me.Label72, Me.Label70, Me.Label69, Me.Label68, Me.Label76, Me.Label77, Me.Label23, Me.Label24, Me.Label25, Me.Label26, Me.Label82})
+        For Each c In New System.Windows.Forms.Control() {pick, Me.Label33, Me.sprShares, Me.cmdPrintSchedule1, Me.Label34, Me.sprSecurities, Me.cmdPrintSchedule2, Me.Label35, Me.sprSums, Me.cmdPrintSchedule3, Me.Label36, Me.sprUnits, Me.cmdPrintSchedule4, Me.Label37, Me.SprAccount, Me.cmdPrintSchedule5, Me.chkPrintSchedule} : Me.pnlLayout.SetFlowBreak(c, True) : Next
         Me.pnlLayout.Dock = System.Windows.Forms.DockStyle.Fill
         Me.pnlLayout.AutoScroll = True
         Me.pnlLayout.Name = "pnlLayout"

@@ -1165,10 +1165,10 @@ Partial Class frmForm16TRACES
         '
         Me.Label19.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label19.ForeColor = System.Drawing.Color.Black
-        Me.Label19.Location = New System.Drawing.Point(1029, 310)
+        Me.Label19.Location = New System.Drawing.Point(996, 310)
         Me.Label19.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
         Me.Label19.Name = "Label19"
-        Me.Label19.Size = New System.Drawing.Size(153, 44)
+        Me.Label19.Size = New System.Drawing.Size(217, 44)
         Me.Label19.TabIndex = 451
         Me.Label19.Text = "Amount of Tax Deposited" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & " /remitted"
         Me.Label19.TextAlign = System.Drawing.ContentAlignment.TopCenter
