@@ -134,7 +134,8 @@ Partial Public Class frmForm49AA
 
             ' MySQL does not accept nvarchar(max), so the unbounded SQL Server columns are
             ' nvarchar(350) here. Text longer than 350 characters fits on SQL Server but not on
-            ' MySQL.
+            ' MySQL. The income flags are tinyint(1), which comes back as a Boolean as SQL Server's
+            ' bit does, so the load's comparison with "True" holds on both.
             sSQL = "CREATE TABLE IF NOT EXISTS " & TableName & "(" &
            "ID bigint NOT NULL AUTO_INCREMENT," &
 "AssesseeNo bigint NULL," &
@@ -189,12 +190,12 @@ Partial Public Class frmForm49AA
 "RegNumber nvarchar(50) NULL," &
 "CitizenshipCountry nvarchar(100) NULL," &
 "ISDCode nvarchar(20) NULL," &
-"SalEmp bit NULL," &
-"HouseIncome bit NULL," &
-"BusiIncome bit NULL," &
-"CapitailIncome bit NULL," &
-"OtherSourceIncome bit NULL," &
-"Noincome bit NULL," &
+"SalEmp tinyint(1) NULL," &
+"HouseIncome tinyint(1) NULL," &
+"BusiIncome tinyint(1) NULL," &
+"CapitailIncome tinyint(1) NULL," &
+"OtherSourceIncome tinyint(1) NULL," &
+"Noincome tinyint(1) NULL," &
 "BussCode nvarchar(350) NULL," &
 "RepNamePrefix nvarchar(100) NULL," &
 "RepLastName nvarchar(350) NULL," &
@@ -231,6 +232,9 @@ Partial Public Class frmForm49AA
 "Place nvarchar(350) NULL ,PRIMARY KEY (`ID`));"
 
             Connect.RunSql(sSQL)
+            ' A table made before held the flags as bit, which comes back as a number; its ticks
+            ' are kept as tinyint(1).
+            Connect.RunSql("ALTER TABLE " & TableName & " MODIFY SalEmp tinyint(1) NULL, MODIFY HouseIncome tinyint(1) NULL, MODIFY BusiIncome tinyint(1) NULL, MODIFY CapitailIncome tinyint(1) NULL, MODIFY OtherSourceIncome tinyint(1) NULL, MODIFY Noincome tinyint(1) NULL")
         End If
 
 PROC_EXIT:
@@ -305,7 +309,7 @@ PROC_ERR:
         dr("Capacity") = txtCapacity.Text
         If chkOtherNameYes.Checked = True Then
             dr("OthName") = "Yes"
-        ElseIf chkOtherNameYes.Checked = True Then
+        ElseIf chkOtherNameNo.Checked = True Then
             dr("OthName") = "No"
         End If
         If chkOtherPrefix1.Checked = True Then

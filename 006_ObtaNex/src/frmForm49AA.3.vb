@@ -195,9 +195,9 @@ Partial Public Class frmForm49AA
 
             txtISDCode.Text = IIf(IsDBNull(tblForm49AA.Rows(0).Item("ISDCode")), "", tblForm49AA.Rows(0).Item("ISDCode"))
 
-            ' Income flags are stored as the text "True". Any other non-NULL value unchecks the
-            ' box, while NULL leaves it untouched. The Yes/No groups further down behave
-            ' differently.
+            ' Income flags come back as Booleans (bit, tinyint(1)), equal to "True" when ticked. A
+            ' False unchecks the box, while NULL leaves it untouched. The Yes/No groups further
+            ' down behave differently.
             If IsDBNull(tblForm49AA.Rows(0).Item("SalEmp")) = False Then
                 If tblForm49AA.Rows(0).Item("SalEmp") = "True" Then
                     chkSalary.Checked = True

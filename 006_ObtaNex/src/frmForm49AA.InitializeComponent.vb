@@ -339,14 +339,18 @@ Partial Class frmForm49AA
         Me.Label85.Name = "Label85"
         Me.Label85.Text = "Occupation"
         Me.cboOccupationDetails.Name = "cboOccupationDetails"
+        ' In the order the print ticks them (index 7 has no box on it).
+        Me.cboOccupationDetails.Items.AddRange(New Object() {"Private Sector", "Public Sector", "Business", "Professional", "Agriculturist", "Retired", "Housewife", "Student", "Others"})
         Me.Label84.AutoSize = True
         Me.Label84.Name = "Label84"
         Me.Label84.Text = "Citizenship Status"
         Me.cboCitizenshipStatus.Name = "cboCitizenshipStatus"
+        Me.cboCitizenshipStatus.Items.AddRange(New Object() {"Foreigner", "PIO", "OCI"})
         Me.Label83.AutoSize = True
         Me.Label83.Name = "Label83"
         Me.Label83.Text = "Marital Status"
         Me.cboMaritalStatus.Name = "cboMaritalStatus"
+        Me.cboMaritalStatus.Items.AddRange(New Object() {"Single", "Married", "Divorced", "Widow"})
         Me.chkFinancialIns.Text = "Financial Institution"
         Me.chkFinancialIns.AutoSize = True
         Me.chkFinancialIns.Name = "chkFinancialIns"
@@ -478,9 +482,11 @@ Partial Class frmForm49AA
         Me.lblID.AutoSize = True
         Me.lblID.Name = "lblID"
         Me.Panel2.Name = "Panel2"
-        Me.cmdResAddFill1.Text = "ResAddFill1"
+        Me.cmdResAddFill1.Text = "Fill Residence Address from Assessee"
+        Me.cmdResAddFill1.AutoSize = True
         Me.cmdResAddFill1.Name = "cmdResAddFill1"
-        Me.cmdOffAddFill1.Text = "OffAddFill1"
+        Me.cmdOffAddFill1.Text = "Fill Office Address from Assessee"
+        Me.cmdOffAddFill1.AutoSize = True
         Me.cmdOffAddFill1.Name = "cmdOffAddFill1"
         Me.Label2.AutoSize = True
         Me.Label2.Name = "Label2"
@@ -493,6 +499,7 @@ Partial Class frmForm49AA
         Me.Label5.Text = "Residence: Road / Street / Lane / Post Office"
         Me.lblAssesseeNo.AutoSize = True
         Me.lblAssesseeNo.Name = "lblAssesseeNo"
+        Me.lblAssesseeNo.Visible = False
         Me.btnNew.Text = "New"
         Me.btnNew.Name = "btnNew"
         Me.btnSave.Text = "Save"
@@ -501,9 +508,11 @@ Partial Class frmForm49AA
         Me.btnPreview.Name = "btnPreview"
         Me.btnPrint.Text = "Print"
         Me.btnPrint.Name = "btnPrint"
-        Me.btnDeleteForm.Text = "DeleteForm"
+        Me.btnDeleteForm.Text = "Delete Form"
+        Me.btnDeleteForm.AutoSize = True
         Me.btnDeleteForm.Name = "btnDeleteForm"
-        Me.btnAnnexureABC.Text = "AnnexureABC"
+        Me.btnAnnexureABC.Text = "Annexure"
+        Me.btnAnnexureABC.AutoSize = True
         Me.btnAnnexureABC.Name = "btnAnnexureABC"
         Me.btnInstruction.Text = "Instruction"
         Me.btnInstruction.Name = "btnInstruction"
@@ -555,9 +564,11 @@ Partial Class frmForm49AA
         Me.Label108.AutoSize = True
         Me.Label108.Name = "Label108"
         Me.Label108.Text = "Office: Country"
-        Me.btnCloseAnnexure.Text = "CloseAnnexure"
+        Me.btnCloseAnnexure.Text = "Close Annexure"
+        Me.btnCloseAnnexure.AutoSize = True
         Me.btnCloseAnnexure.Name = "btnCloseAnnexure"
-        Me.btnPrintAnnexure.Text = "PrintAnnexure"
+        Me.btnPrintAnnexure.Text = "Print Annexure"
+        Me.btnPrintAnnexure.AutoSize = True
         Me.btnPrintAnnexure.Name = "btnPrintAnnexure"
         Me.cboPendingPAN.Name = "cboPendingPAN"
         Me.Label1.AutoSize = True
@@ -610,6 +621,7 @@ Partial Class frmForm49AA
         Me.Check1.Text = "Check1"
         Me.Check1.AutoSize = True
         Me.Check1.Name = "Check1"
+        Me.Check1.Visible = False
         Me.Label14.AutoSize = True
         Me.Label14.Name = "Label14"
         Me.Label14.Text = "Title"
@@ -647,6 +659,7 @@ Partial Class frmForm49AA
         Me.Check2.Text = "Check2"
         Me.Check2.AutoSize = True
         Me.Check2.Name = "Check2"
+        Me.Check2.Visible = False
         Me.Label20.AutoSize = True
         Me.Label20.Name = "Label20"
         Me.Label20.Text = "Residence: ZIP Code"
@@ -711,9 +724,11 @@ Partial Class frmForm49AA
         Me.Label26.AutoSize = True
         Me.Label26.Name = "Label26"
         Me.Label26.Text = "Gender"
-        Me.btnPreviewAnnexure.Text = "PreviewAnnexure"
+        Me.btnPreviewAnnexure.Text = "Preview Annexure"
+        Me.btnPreviewAnnexure.AutoSize = True
         Me.btnPreviewAnnexure.Name = "btnPreviewAnnexure"
-        Me.btnSaveAnnexure.Text = "SaveAnnexure"
+        Me.btnSaveAnnexure.Text = "Save Annexure"
+        Me.btnSaveAnnexure.AutoSize = True
         Me.btnSaveAnnexure.Name = "btnSaveAnnexure"
         Me.cboCitizenshipCountry.Name = "cboCitizenshipCountry"
         Me.cboOfficeCountryName.Name = "cboOfficeCountryName"
@@ -721,6 +736,15 @@ Partial Class frmForm49AA
         Me.cboRepState.Name = "cboRepState"
         Me.cboOffState.Name = "cboOffState"
         Me.cboResState.Name = "cboResState"
+        ' The states as the client list holds them (the address buttons copy its state); the
+        ' countries as the 15G/15H supplements list them.
+        Dim states As Object() = {"ANDAMAN AND NICOBAR ISLANDS", "ANDHRA PRADESH", "ARUNACHAL PRADESH", "ASSAM", "BIHAR", "CHANDIGARH", "DADRA AND NAGAR HAVELI", "DAMAN AND DIU", "DELHI", "GOA", "GUJARAT", "HARYANA", "HIMACHAL PRADESH", "JAMMU AND KASHMIR", "KARNATAKA", "KERALA", "LADAKH", "LAKHSWADEEP", "MADHYA PRADESH", "MAHARASHTRA", "MANIPUR", "MEGHALAYA", "MIZORAM", "NAGALAND", "ORISSA", "PONDICHERRY", "PUNJAB", "RAJASTHAN", "SIKKIM", "TAMILNADU", "TELANGANA", "TRIPURA", "UTTAR PRADESH", "WEST BENGAL", "CHHATISHGARH", "UTTARAKHAND", "JHARKHAND", "ODISHA"}
+        Me.cboResState.Items.AddRange(states)
+        Me.cboOffState.Items.AddRange(states)
+        Me.cboRepState.Items.AddRange(states)
+        Me.cboResCountryName.Items.AddRange(ClsError.arrCountryList)
+        Me.cboOfficeCountryName.Items.AddRange(ClsError.arrCountryList)
+        Me.cboCitizenshipCountry.Items.AddRange(ClsError.arrCountryList)
         Me.txtOffFlat.Name = "txtOffFlat"
         Me.txtOfficeName.Name = "txtOfficeName"
         Me.txtResPIN.Name = "txtResPIN"

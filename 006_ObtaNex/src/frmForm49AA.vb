@@ -150,7 +150,7 @@ Partial Public Class frmForm49AA
         putValues(Report.ReportToView, txtMotherMiddleName.Text, 6275, "txt", 6251)
         If chkFathersName.Checked Then
             Call SetCrText(Report.ReportToView, "txtFather", "ü")
-        ElseIf chkSexFemale.Checked Then
+        ElseIf chkMothersName.Checked Then
             Call SetCrText(Report.ReportToView, "txtMother", "ü")
         End If
 

@@ -55,6 +55,37 @@ Public Class PanTanTests
         Assert.Equal("Yes", CStr(Sql("Select Control from TDS_Form49AA where CardName='" & name & "'")).Trim())
         CloseForm("frmForm49AA")
     End Sub
+
+    ' On a new database a saved 49AA comes back whole when reopened (income tick, other name No,
+    ' state), and its print ticks the marital status and the parent's name chosen.
+    <Fact>
+    Public Sub Form49AA_Reopened_IsReadBackAndPrinted()
+        Sql("Drop Table If Exists TDS_Form49AA")
+        Dim f = OpenByMenu("PANForm49AAToolStripMenuItem_Click", "frmForm49AA")
+        Ui.Run(Sub()
+                   Press(f, "btnNew")
+                   SetText(f, "txtAbbreviation", "READ BACK")
+                   For Each tick In {"chkSalary", "chkOtherNameNo", "chkSexMale", "chkMothersName", "chkIndividual"}
+                       Field(Of CheckBox)(f, tick).Checked = True
+                   Next
+                   SetText(f, "cboResState", "MAHARASHTRA")
+                   SetText(f, "cboMaritalStatus", "Married")
+                   Press(f, "btnSave")
+               End Sub)
+        CloseForm("frmForm49AA")
+        f = OpenByMenu("PANForm49AAToolStripMenuItem_Click", "frmForm49AA")
+        Ui.Run(Sub()
+                   Field(Of ComboBox)(f, "cboPendingPAN").SelectedIndex = -1
+                   Field(Of ComboBox)(f, "cboPendingPAN").SelectedIndex = 0
+               End Sub)
+        Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error"))
+        Assert.True(Ui.Run(Function() Field(Of CheckBox)(f, "chkSalary").Checked AndAlso Field(Of CheckBox)(f, "chkOtherNameNo").Checked))
+        Assert.Equal("MAHARASHTRA", Ui.Run(Function() Field(Of ComboBox)(f, "cboResState").Text))
+        Ui.Run(Sub() Press(f, "btnPrint"))
+        Assert.Equal("ü ü", ReportText("txtMarried") & " " & ReportText("txtMother"))
+        CloseForm("frmPrint")
+        CloseForm("frmForm49AA")
+    End Sub
 End Class
 
 ' The PAN applications keep a name for the card: without one nothing is saved.
