@@ -78,11 +78,8 @@ Public Class PanTanTests
                    Press(f, "btnSave")
                End Sub)
         CloseForm("frmForm49AA")
+        ' Opened again, the one saved applicant is loaded.
         f = OpenByMenu("PANForm49AAToolStripMenuItem_Click", "frmForm49AA")
-        Ui.Run(Sub()
-                   Field(Of ComboBox)(f, "cboPendingPAN").SelectedIndex = -1
-                   Field(Of ComboBox)(f, "cboPendingPAN").SelectedIndex = 0
-               End Sub)
         Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error"))
         Assert.True(Ui.Run(Function() Field(Of CheckBox)(f, "chkSalary").Checked AndAlso Field(Of CheckBox)(f, "chkOtherNameNo").Checked))
         Assert.Equal("MAHARASHTRA", Ui.Run(Function() Field(Of ComboBox)(f, "cboResState").Text))
