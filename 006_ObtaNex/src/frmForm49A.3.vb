@@ -310,13 +310,19 @@ Partial Friend Class frmForm49A
                 Connect.RunSql(strSQL)
                 strSQL = "Alter Table TDS_Form49A Add COLUMN MotherIsSingleParent nvarchar(5) NULL"
                 Connect.RunSql(strSQL)
+                ' A table made before held these flags as bit, which takes no "True" and comes back
+                ' as a number; tinyint(1) keeps their ticks (see the CREATE below).
+                strSQL = "Alter Table TDS_Form49A MODIFY HouseIncome tinyint(1) NULL, MODIFY BusiIncome tinyint(1) NULL, MODIFY CapitailIncome tinyint(1) NULL, MODIFY OtherSourceIncome tinyint(1) NULL, MODIFY Noincome tinyint(1) NULL"
+                Connect.RunSql(strSQL)
                 ' Existing MySQL tables go through the same ID step as newly created ones.
                 clsCreateTable.AddAutoIcrementinID(strTableName)
                 Exit Sub
             Else
 
                 ' IF NOT EXISTS makes this a no-op when the table is already there. Text columns
-                ' are nvarchar(500) here, where the SQL Server table uses nvarchar(max).
+                ' are nvarchar(500) here, where the SQL Server table uses nvarchar(max). SalEmp is
+                ' bit, read back as the number 1 that the load compares with; the other income flags
+                ' are tinyint(1), read back as Booleans equal to the load's "True".
                 strSQL = "CREATE TABLE IF NOT EXISTS " & strTableName & "(" &
                 "ID bigint NOT NULL AUTO_INCREMENT," &
                 "AssesseeNo bigint NULL," &
@@ -371,11 +377,11 @@ Partial Friend Class frmForm49A
                 "RegNumber nvarchar(50) NULL," &
                 "Citizen nvarchar(100) NULL," &
                 "SalEmp bit NULL," &
-                "HouseIncome bit NULL," &
-                "BusiIncome bit NULL," &
-                "CapitailIncome bit NULL," &
-                "OtherSourceIncome bit NULL," &
-                "Noincome bit NULL," &
+                "HouseIncome tinyint(1) NULL," &
+                "BusiIncome tinyint(1) NULL," &
+                "CapitailIncome tinyint(1) NULL," &
+                "OtherSourceIncome tinyint(1) NULL," &
+                "Noincome tinyint(1) NULL," &
                 "BussCode nvarchar(500) NULL," &
                 "RepNamePrefix nvarchar(100) NULL," &
                 "RepLastName nvarchar(500) NULL," &

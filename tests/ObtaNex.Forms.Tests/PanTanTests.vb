@@ -46,6 +46,34 @@ Public Class PanTanTests
         CloseForm("frmForm49A")
     End Sub
 
+    ' A 49A with Salary, House property and Business ticked is saved; picked again it brings back
+    ' its ticks and what the load reads after them (capacity).
+    <Fact>
+    Public Sub Form49A_IncomeTicks_AreSavedAndReadBack()
+        Dim ticks = {"chkSalary", "chkHouse", "chkBusiness"}
+        Dim name = "INCOME " & (DateTime.Now.Ticks Mod 100000).ToString()
+        Dim f = OpenByMenu("PANFormToolStripMenuItem_Click", "frmForm49A")
+        Ui.Run(Sub()
+                   Press(f, "btnNew")
+                   SetText(f, "txtAbbreviation", name)
+                   SetText(f, "txtCapacity", name)
+                   For Each tick In ticks
+                       Field(Of CheckBox)(f, tick).Checked = True
+                   Next
+                   Press(f, "btnSave")
+               End Sub)
+        CloseForm("frmForm49A")
+        f = OpenByMenu("PANFormToolStripMenuItem_Click", "frmForm49A")
+        Ui.Run(Sub()
+                   Dim saved = Field(Of ComboBox)(f, "cboPendingPAN")
+                   saved.SelectedIndex = saved.FindStringExact(name)
+               End Sub)
+        Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error"))
+        Assert.True(Ui.Run(Function() ticks.All(Function(t) Field(Of CheckBox)(f, t).Checked)))
+        Assert.Equal(name, Ui.Run(Function() Field(Of Control)(f, "txtCapacity").Text))
+        CloseForm("frmForm49A")
+    End Sub
+
     ' 49AA saves a ticked answer as its box's caption; the load reads "Yes" back as Yes.
     <Fact>
     Public Sub Form49AA_TickedYes_IsSavedAsYes()
