@@ -108,7 +108,9 @@ Partial Public Class frmForm15HOld
             End If
         Else
             ' Text columns are capped at 300 characters here, where SQL Server uses nvarchar(max).
-            ' Values longer than 300 characters fit only in the SQL Server table.
+            ' Values longer than 300 characters fit only in the SQL Server table. The schedule ticks
+            ' are tinyint(1), which comes back as a Boolean as SQL Server's bit does, so the load's
+            ' comparison with "True" holds on both.
             strUpdate = "CREATE TABLE IF NOT EXISTS " & tblName & "(" &
                         "ID bigint NOT NULL AUTO_INCREMENT," &
                         "AssesseeNo bigint NULL," &
@@ -163,14 +165,18 @@ Partial Public Class frmForm15HOld
                         "Commissioner2 nvarchar(300) NULL," &
                         "Place2 nvarchar(300) NULL," &
                         "Date2 nvarchar(20) NULL," &
-                        "chkSch1 bit NULL," &
-                        "chkSch2 bit NULL," &
-                        "chkSch3 bit NULL," &
-                        "chkSch4 bit NULL," &
-                        "chkSch5 bit NULL," &
+                        "chkSch1 tinyint(1) NULL," &
+                        "chkSch2 tinyint(1) NULL," &
+                        "chkSch3 tinyint(1) NULL," &
+                        "chkSch4 tinyint(1) NULL," &
+                        "chkSch5 tinyint(1) NULL," &
                         "EstimatedIncomeFromSource Double NULL " &
                         ",PRIMARY KEY (`ID`));"
 
+            Connect.RunSql(strUpdate)
+            ' A table made before held the ticks as bit, which comes back as a number; its ticks
+            ' are kept as tinyint(1).
+            strUpdate = "ALTER TABLE " & tblName & " MODIFY chkSch1 tinyint(1) NULL, MODIFY chkSch2 tinyint(1) NULL, MODIFY chkSch3 tinyint(1) NULL, MODIFY chkSch4 tinyint(1) NULL, MODIFY chkSch5 tinyint(1) NULL"
             Connect.RunSql(strUpdate)
         End If
 L0:
