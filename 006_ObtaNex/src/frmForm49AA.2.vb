@@ -572,6 +572,9 @@ PROC_ERR:
 
         If cboPendingPAN.Text <> "" Then
 
+            ' The form is cleared first, so the picked entry shows only its own answers; the ID
+            ' is set after, since ResetForm makes it -1.
+            ResetForm()
             ' Each item is a row of FillCombo's "Select ID,CardName". Column 0 is ID, so
             ' reordering that select changes what lands in lblID.
             lblID.Text = cboPendingPAN.Items(cboPendingPAN.SelectedIndex).item(0).ToString

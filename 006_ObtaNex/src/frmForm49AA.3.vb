@@ -38,8 +38,8 @@ Partial Public Class frmForm49AA
             txtAONo.Text = IIf(IsDBNull(tblForm49AA.Rows(0).Item("AONo")), "", tblForm49AA.Rows(0).Item("AONo"))
 
             ' Only an exact match with one of these four strings checks a box. Other values and
-            ' NULL check nothing, and this code never clears a box, so one checked earlier stays
-            ' checked.
+            ' NULL check nothing. This code clears no box; the pick clears the form before it
+            ' loads.
             If IsDBNull(tblForm49AA.Rows(0).Item("NamePrefix")) = False Then
                 If tblForm49AA.Rows(0).Item("NamePrefix") = "Shri" Then
                     chkPrefix1.Checked = True

@@ -146,6 +146,7 @@ Err_Handler:
         txtResDist.Text = ""
         txtResTaluka.Text = ""
         cboResState.SelectedIndex = -1
+        cboResCountryName.SelectedIndex = -1
         txtResPIN.Text = ""
         txtResPO.Text = ""
         txtOfficeName.Text = ""
@@ -154,6 +155,7 @@ Err_Handler:
         txtOffDist.Text = ""
         txtOffTaluka.Text = ""
         cboOffState.SelectedIndex = -1
+        cboOfficeCountryName.SelectedIndex = -1
         txtOffPIN.Text = ""
         txtOffPO.Text = ""
 
@@ -231,6 +233,9 @@ Err_Handler:
         cboOccupationDetails.SelectedIndex() = -1
         chkPrivateCompany.Checked = False
         chkPublicCompany.Checked = False
+        chkStockExchangeYes.Checked = False
+        chkStockExchangeNo.Checked = False
+        txtStockExchange.Text = ""
         chkBodyCorporate.Checked = False
         chkFinancialIns.Checked = False
         chkNonGovOrg.Checked = False

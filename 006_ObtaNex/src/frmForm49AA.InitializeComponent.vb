@@ -481,6 +481,7 @@ Partial Class frmForm49AA
         Me.Label105.Text = "Office: ZIP Code"
         Me.lblID.AutoSize = True
         Me.lblID.Name = "lblID"
+        Me.lblID.Visible = False
         Me.Panel2.Name = "Panel2"
         Me.cmdResAddFill1.Text = "Fill Residence Address from Assessee"
         Me.cmdResAddFill1.AutoSize = True

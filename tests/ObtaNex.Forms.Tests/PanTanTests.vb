@@ -88,6 +88,40 @@ Public Class PanTanTests
         CloseForm("frmPrint")
         CloseForm("frmForm49AA")
     End Sub
+
+    ' A picked 49AA applicant shows only its own answers, not those of the one shown before, and
+    ' Save then updates it.
+    <Fact>
+    Public Sub Form49AA_PickedApplicant_ShowsOnlyItsOwnAnswers()
+        Dim f = OpenByMenu("PANForm49AAToolStripMenuItem_Click", "frmForm49AA")
+        Dim a = "A " & (DateTime.Now.Ticks Mod 100000).ToString(), b = "B" & a
+        Ui.Run(Sub()
+                   Press(f, "btnNew")
+                   SetText(f, "txtAbbreviation", a)
+                   For Each tick In {"chkSexFemale", "chkSalary", "chkHouse"}
+                       Field(Of CheckBox)(f, tick).Checked = True
+                   Next
+                   SetText(f, "cboResCountryName", "CANADA-1")
+                   Press(f, "btnSave")
+                   Press(f, "btnNew")
+                   SetText(f, "txtAbbreviation", b)
+                   Field(Of CheckBox)(f, "chkSexMale").Checked = True
+                   Field(Of CheckBox)(f, "chkBusiness").Checked = True
+                   Press(f, "btnSave")
+               End Sub)
+        CloseForm("frmForm49AA")
+        f = OpenByMenu("PANForm49AAToolStripMenuItem_Click", "frmForm49AA")
+        Ui.Run(Sub()
+                   Dim c = Field(Of ComboBox)(f, "cboPendingPAN")
+                   c.SelectedIndex = c.FindStringExact(a)
+                   c.SelectedIndex = c.FindStringExact(b)
+                   Assert.False(Field(Of CheckBox)(f, "chkSalary").Checked Or Field(Of CheckBox)(f, "chkHouse").Checked Or Field(Of CheckBox)(f, "chkSexFemale").Checked)
+                   Assert.Equal("", Field(Of ComboBox)(f, "cboResCountryName").Text)
+                   Press(f, "btnSave")
+               End Sub)
+        Assert.Equal(1L, CLng(Sql("Select count(*) from TDS_Form49AA where CardName='" & b & "'")))
+        CloseForm("frmForm49AA")
+    End Sub
 End Class
 
 ' The PAN applications keep a name for the card: without one nothing is saved.
