@@ -135,8 +135,8 @@ Partial Public Class frmPANCorrectionForm
         rowGrid("FirstName2") = txtFatherFirstName.Text
         rowGrid("MiddleName2") = txtFatherMiddleName.Text
 
-        ' These columns only appear through the ALTERs in CheckTableForPANCorrection. The Contains
-        ' check lets the save go on when an old table was not upgraded.
+        ' CheckTableForPANCorrection creates these columns, or adds them to an older table. The
+        ' Contains check lets the save go on when an old table was not upgraded.
         If tblTable.Columns.Contains("MotherLastName") Then
             rowGrid("MotherLastName") = txtMotherLastName.Text
         End If
@@ -420,6 +420,11 @@ L1:
             "[LastName2] [nvarchar](50) NULL," &
             "[FirstName2] [nvarchar](30) NULL," &
             "[MiddleName2] [nvarchar](30) NULL," &
+            "[MotherLastName] [nvarchar](50) NULL," &
+            "[MotherFirstName] [nvarchar](50) NULL," &
+            "[MotherMiddleName] [nvarchar](50) NULL," &
+            "[chkFather] [tinyint] NULL," &
+            "[chkMother] [tinyint] NULL," &
             "[DOB] [nvarchar](20) NULL," &
             "[Male] [tinyint] NULL," &
             "[Female] [tinyint] NULL," &
@@ -525,6 +530,11 @@ L1:
             "LastName2 nvarchar(50) NULL," &
             "FirstName2 nvarchar(30) NULL," &
             "MiddleName2 nvarchar(30) NULL," &
+            "MotherLastName nvarchar(50) NULL," &
+            "MotherFirstName nvarchar(50) NULL," &
+            "MotherMiddleName nvarchar(50) NULL," &
+            "chkFather int NULL," &
+            "chkMother int NULL," &
             "DOB nvarchar(20) NULL," &
             "Male int NULL," &
             "Female int NULL," &

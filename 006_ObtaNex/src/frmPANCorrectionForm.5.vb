@@ -202,21 +202,20 @@ Partial Public Class frmPANCorrectionForm
                     chk12.Checked = False
                 End If
 
-                ' When both chkFather and chkMother columns exist, chkMother is read last, so it
-                ' decides chk12's final state.
+                ' The Father's name / Mother's name ticks, on tables that have these columns.
                 If tblForm49B.Columns.Contains("chkFather") Then
                     If IIf(IsDBNull(.Item("chkFather")), "", .Item("chkFather")).ToString = "1" Then
-                        chk12.Checked = True
+                        chkFatherName.Checked = True
                     Else
-                        chk12.Checked = False
+                        chkFatherName.Checked = False
                     End If
                 End If
 
                 If tblForm49B.Columns.Contains("chkMother") Then
                     If IIf(IsDBNull(.Item("chkMother")), "", .Item("chkMother")).ToString = "1" Then
-                        chk12.Checked = True
+                        chkMotherName.Checked = True
                     Else
-                        chk12.Checked = False
+                        chkMotherName.Checked = False
                     End If
                 End If
 

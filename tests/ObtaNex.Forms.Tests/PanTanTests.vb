@@ -26,6 +26,31 @@ Public Class PanTanTests
         CloseForm(form)
     End Sub
 
+    ' On a new database a PAN correction's mother's name and its Mother's name tick are saved, and
+    ' come back when it is picked again.
+    <Fact>
+    Public Sub PANCorrection_MothersName_IsReadBack()
+        TheAssessee()
+        Sql("Drop Table If Exists TDS_NewPANForm")
+        Dim f = OpenByMenu("PANCorrectionToolStripMenuItem_Click", "frmPANCorrectionForm")
+        Ui.Run(Sub()
+                   Press(f, "btnNew")
+                   SetText(f, "txtCardName", "MOTHER TICKED")
+                   SetText(f, "txtMotherLastName", "DEVI")
+                   Field(Of CheckBox)(f, "chkMotherName").Checked = True
+                   Press(f, "btnSave")
+               End Sub)
+        CloseForm("frmPANCorrectionForm")
+        f = OpenByMenu("PANCorrectionToolStripMenuItem_Click", "frmPANCorrectionForm")
+        Ui.Run(Sub()
+                   Dim list = Field(Of ComboBox)(f, "cboPendingPAN")
+                   list.SelectedIndex = list.FindStringExact("MOTHER TICKED")
+               End Sub)
+        Assert.Equal("DEVI", Ui.Run(Function() Field(Of Control)(f, "txtMotherLastName").Text))
+        Assert.True(Ui.Run(Function() Field(Of CheckBox)(f, "chkMotherName").Checked AndAlso Not Field(Of CheckBox)(f, "chkFatherName").Checked))
+        CloseForm("frmPANCorrectionForm")
+    End Sub
+
     ' On a new database (the form makes its table when it opens) 49A's first save is kept, and
     ' loaded when the form is opened again.
     <Fact>
