@@ -212,7 +212,7 @@ Partial Class frmForm27C
         Me.lblID.Name = "lblID"
         Me.lblID.Size = New System.Drawing.Size(21, 17)
         Me.lblID.TabIndex = 130
-        Me.lblID.Text = "ID"
+        Me.lblID.Text = "-1"
         Me.lblID.Visible = False
         '
         'lblAY

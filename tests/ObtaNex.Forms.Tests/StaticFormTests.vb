@@ -27,6 +27,20 @@ Public Class StaticFormTests
         Next
     End Sub
 
+    ' Issue 41 item 5: on a freshly opened Form 27C a declaration saved twice stays one row.
+    <Fact>
+    Public Sub Form27C_SavedTwice_IsOneRow()
+        Dim buyer = "BUYER " & DateTime.Now.Ticks
+        Dim f = OpenByMenu("Form27CToolStripMenuItem_Click", "frmForm27C")
+        Ui.Run(Sub()
+                   SetText(f, "txtBuyerName", buyer)
+                   Press(f, "btnSave")
+                   Press(f, "btnSave")
+               End Sub)
+        Assert.Equal(1, CInt(Sql("Select Count(*) From TDS_Form27C Where txtBuyerName='" & buyer & "'")))
+        CloseForm("frmForm27C")
+    End Sub
+
     <Fact>
     Public Sub Form36Old_OpensInsideTheMainWindowAndSaves()
         Dim no = TheAssessee()
