@@ -245,18 +245,18 @@ Partial Public Class frmForm16
                 strDedducatorAddress = ""
                 ' The employee address has no pincode, state, phone or email, unlike the
                 ' employer's.
-                strDedducatorAddress = IIf(IsDBNull(rdoData("Address1")), "", rdoData("Address1")) + ","
+                strDedducatorAddress = IIf(IsDBNull(rdoData("Address1")), "", rdoData("Address1"))
                 If IIf(IsDBNull(rdoData("Address2")), "", rdoData("Address2")) <> "" Then
-                    strDedducatorAddress = strDedducatorAddress & IIf(IsDBNull(rdoData("Address2")), "", rdoData("Address2")) & ", "
+                    strDedducatorAddress = strDedducatorAddress & vbCrLf & IIf(IsDBNull(rdoData("Address2")), "", rdoData("Address2"))
                 End If
                 If IIf(IsDBNull(rdoData("Address3")), "", rdoData("Address3")) <> "" Then
-                    strDedducatorAddress = strDedducatorAddress & IIf(IsDBNull(rdoData("Address3")), "", rdoData("Address3")) & ", "
+                    strDedducatorAddress = strDedducatorAddress & vbCrLf & IIf(IsDBNull(rdoData("Address3")), "", rdoData("Address3"))
                 End If
                 If IIf(IsDBNull(rdoData("Address4")), "", rdoData("Address4")) <> "" Then
-                    strDedducatorAddress = strDedducatorAddress & Chr(13) + Chr(10) & IIf(IsDBNull(rdoData("Address4")), "", rdoData("Address4")) & ", "
+                    strDedducatorAddress = strDedducatorAddress & Chr(13) + Chr(10) & IIf(IsDBNull(rdoData("Address4")), "", rdoData("Address4"))
                 End If
                 If IIf(IsDBNull(rdoData("Address5")), "", rdoData("Address5")) <> "" Then
-                    strDedducatorAddress = strDedducatorAddress & IIf(IsDBNull(rdoData("Address5")), "", rdoData("Address5"))
+                    strDedducatorAddress = strDedducatorAddress & vbCrLf & IIf(IsDBNull(rdoData("Address5")), "", rdoData("Address5"))
                 End If
                 ' Valid period dates here overwrite the ones taken from the header.
                 If IsDate(IIf(IsDBNull(rdoData("PeriodFrom")), "", rdoData("PeriodFrom"))) = True Then
@@ -275,18 +275,18 @@ Partial Public Class frmForm16
                 txtEmployeeName.Text = IIf(IsDBNull(rdoMyData("DeducteeName")), "", rdoMyData("DeducteeName"))
                 txtEmployeePAN.Text = IIf(IsDBNull(rdoMyData("DeducteePAN")), "", rdoMyData("DeducteePAN"))
                 strDedducatorAddress = ""
-                strDedducatorAddress = IIf(IsDBNull(rdoMyData("Address1")), "", rdoMyData("Address1")) + ","
+                strDedducatorAddress = IIf(IsDBNull(rdoMyData("Address1")), "", rdoMyData("Address1"))
                 If IIf(IsDBNull(rdoMyData("Address2")), "", rdoMyData("Address2")) <> "" Then
-                    strDedducatorAddress = strDedducatorAddress & IIf(IsDBNull(rdoMyData("Address2")), "", rdoMyData("Address2")) & ", "
+                    strDedducatorAddress = strDedducatorAddress & vbCrLf & IIf(IsDBNull(rdoMyData("Address2")), "", rdoMyData("Address2"))
                 End If
                 If IIf(IsDBNull(rdoMyData("Address3")), "", rdoMyData("Address3")) <> "" Then
-                    strDedducatorAddress = strDedducatorAddress & IIf(IsDBNull(rdoMyData("Address3")), "", rdoMyData("Address3")) & ", "
+                    strDedducatorAddress = strDedducatorAddress & vbCrLf & IIf(IsDBNull(rdoMyData("Address3")), "", rdoMyData("Address3"))
                 End If
                 If IIf(IsDBNull(rdoMyData("Address4")), "", rdoMyData("Address4")) <> "" Then
-                    strDedducatorAddress = strDedducatorAddress & Chr(13) + Chr(10) & IIf(IsDBNull(rdoMyData("Address4")), "", rdoMyData("Address4")) & ", "
+                    strDedducatorAddress = strDedducatorAddress & Chr(13) + Chr(10) & IIf(IsDBNull(rdoMyData("Address4")), "", rdoMyData("Address4"))
                 End If
                 If IIf(IsDBNull(rdoMyData("Address5")), "", rdoMyData("Address5")) <> "" Then
-                    strDedducatorAddress = strDedducatorAddress & IIf(IsDBNull(rdoMyData("Address5")), "", rdoMyData("Address5"))
+                    strDedducatorAddress = strDedducatorAddress & vbCrLf & IIf(IsDBNull(rdoMyData("Address5")), "", rdoMyData("Address5"))
                 End If
                 If IsDate(IIf(IsDBNull(rdoMyData("PeriodFrom")), "", rdoMyData("PeriodFrom"))) = True Then
                     mskPeriodFrom.Text = CDate(IIf(IsDBNull(rdoMyData("PeriodFrom")), "", rdoMyData("PeriodFrom"))).ToString("dd/MM/yyyy")

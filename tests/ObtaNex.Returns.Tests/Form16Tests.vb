@@ -3,6 +3,35 @@
 ' computation F12/F5), Part B from the computation, the tax and challan from the quarter, and previewed
 ' through the report stand-in.
 Public Class Form16Tests
+    ' A manual certificate's employee address, saved, reopened from the saved list and saved again
+    ' untouched, stays as typed, one line to a column (issue 41 item 6).
+    <Fact>
+    Public Sub Form16_EmployeeAddressUnchangedByReopenAndSave()
+        Dim no = NewAssessee()
+        Dim open = Function()
+                       Ui.Run(Sub() Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form16FY1819ToolStripMenuItem7").PerformClick())
+                       Dim f = OpenForm("frmForm16")
+                       Ui.Run(Sub() Field(Of RadioButton)(f, "radManual").Checked = True)
+                       Return f
+                   End Function
+        Dim f1 = open()
+        Ui.Run(Sub()
+                   Click(f1, "btnNew_Click")
+                   Field(Of Control)(f1, "txtEmployeeName").Text = "ADDRESS EMPLOYEE"
+                   Field(Of Control)(f1, "txtEmployeePAN").Text = "AAAPA1234A"
+                   Field(Of Control)(f1, "txtEmployeeAddress").Text = "12 MG ROAD" & vbCrLf & "PUNE"
+                   Click(f1, "btnSave_Click")
+                   f1.Close()
+               End Sub)
+        Dim f2 = open()
+        Ui.Run(Sub()
+                   Field(Of ComboBox)(f2, "cboCertificateList").SelectedIndex = 0
+                   Click(f2, "btnSave_Click")
+                   f2.Close()
+               End Sub)
+        Assert.Equal("12 MG ROAD|PUNE|", CStr(Sql("Select Concat(Address1, '|', Coalesce(Address2, ''), '|', Coalesce(Address3, '')) From TDS_TRACES_Certificate_Info_16 Where AssesseeNo=" & no & " And FormType='16-Manual'")))
+    End Sub
+
     <Fact>
     Public Sub Form16_GeneratedFromThe24QSalaryAnnexureAndPreviewed()
         Dim no = NewAssessee()
