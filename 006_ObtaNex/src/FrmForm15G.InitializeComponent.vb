@@ -225,6 +225,7 @@ Partial Class FrmForm15G
         Me.txtDateofIncomeCredited.Name = "txtDateofIncomeCredited"
         Me.lblID.AutoSize = True
         Me.lblID.Name = "lblID"
+        Me.lblID.Visible = False
         Me.Panel1.Name = "Panel1"
         Me.GroupBox1.Name = "GroupBox1"
         Me.txtTop.Name = "txtTop"

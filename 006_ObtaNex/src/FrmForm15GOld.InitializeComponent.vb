@@ -480,6 +480,7 @@ Partial Class FrmForm15GOld
         Me.cmdPrintSchedule5.Name = "cmdPrintSchedule5"
         Me.lblID.AutoSize = True
         Me.lblID.Name = "lblID"
+        Me.lblID.Visible = False
         Me.Panel1.Name = "Panel1"
         Me.GroupBox1.Name = "GroupBox1"
         Me.txtTop.Name = "txtTop"

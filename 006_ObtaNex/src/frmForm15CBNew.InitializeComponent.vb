@@ -679,6 +679,8 @@ Partial Class frmForm15CBNew
         Me.sprValidation.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprValidation_Sheet1})
         Me.sprValidation.Size = New System.Drawing.Size(900, 220)
         Me.sprValidation.Name = "sprValidation"
+        Me.sprValidation_Sheet1.Columns.Get(0).Label = "Validation Errors"
+        Me.sprValidation_Sheet1.Columns.Get(0).Width = 860.0!
         Me.txtCAPAN.Name = "txtCAPAN"
         Me.Label91.AutoSize = True
         Me.Label91.Name = "Label91"
@@ -713,6 +715,28 @@ Partial Class frmForm15CBNew
         Me.sprCAMaster.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprCAMaster_Sheet1})
         Me.sprCAMaster.Size = New System.Drawing.Size(900, 220)
         Me.sprCAMaster.Name = "sprCAMaster"
+        Me.sprCAMaster_Sheet1.DataAutoHeadings = False
+        Me.sprCAMaster_Sheet1.DataAutoSizeColumns = False
+        Me.sprCAMaster_Sheet1.ColumnCount = 17
+        Me.sprCAMaster_Sheet1.Columns.Default.Width = 130.0!
+        Me.sprCAMaster_Sheet1.Columns.Get(0).Label = "ID"
+        Me.sprCAMaster_Sheet1.Columns.Get(1).Label = "Name"
+        Me.sprCAMaster_Sheet1.Columns.Get(2).Label = "Firm Name"
+        Me.sprCAMaster_Sheet1.Columns.Get(3).Label = "Flat"
+        Me.sprCAMaster_Sheet1.Columns.Get(4).Label = "Premises"
+        Me.sprCAMaster_Sheet1.Columns.Get(5).Label = "Road"
+        Me.sprCAMaster_Sheet1.Columns.Get(6).Label = "Area"
+        Me.sprCAMaster_Sheet1.Columns.Get(7).Label = "City"
+        Me.sprCAMaster_Sheet1.Columns.Get(8).Label = "State"
+        Me.sprCAMaster_Sheet1.Columns.Get(9).Label = "Country"
+        Me.sprCAMaster_Sheet1.Columns.Get(10).Label = "PIN"
+        Me.sprCAMaster_Sheet1.Columns.Get(11).Label = "Membership Number"
+        Me.sprCAMaster_Sheet1.Columns.Get(12).Label = "Registration Number"
+        Me.sprCAMaster_Sheet1.Columns.Get(13).Label = "CA User ID"
+        Me.sprCAMaster_Sheet1.Columns.Get(14).Label = "CA PAN"
+        Me.sprCAMaster_Sheet1.Columns.Get(15).Label = "CA DOB"
+        Me.sprCAMaster_Sheet1.Columns.Get(16).Label = "CA Password"
+        Me.sprCAMaster_Sheet1.Columns.Get(0).Width = 40.0!
         Me.txtCAPassword.Name = "txtCAPassword"
         Me.Label95.AutoSize = True
         Me.Label95.Name = "Label95"
