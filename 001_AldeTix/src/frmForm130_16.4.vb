@@ -69,7 +69,7 @@ FormType:
             If rsOnline.Read Then
                 txtEmployerName.Text = IIf(IsDBNull(rsOnline.Item("DeductorName")) = True, "", rsOnline.Item("DeductorName"))
                 strTemp = ""
-                strTemp = IIf(IsDBNull(rsOnline.Item("DeductorAddress1")) = True, "", rsOnline.Item("DeductorAddress1")) + ","
+                strTemp = IIf(IsDBNull(rsOnline.Item("DeductorAddress1")) = True, "", rsOnline.Item("DeductorAddress1"))
                 If IIf(IsDBNull(rsOnline.Item("DeductorAddress2")) = True, "", rsOnline.Item("DeductorAddress2")) <> "" Then
                     strTemp = strTemp + IIf(IsDBNull(rsOnline.Item("DeductorAddress2")) = True, "", rsOnline.Item("DeductorAddress2")) + ", "
                 End If
@@ -135,7 +135,7 @@ FormType:
             If rsOnlineMySql.Read Then
                 txtEmployerName.Text = IIf(IsDBNull(rsOnlineMySql.Item("DeductorName")) = True, "", rsOnlineMySql.Item("DeductorName"))
                 strTemp = ""
-                strTemp = IIf(IsDBNull(rsOnlineMySql.Item("DeductorAddress1")) = True, "", rsOnlineMySql.Item("DeductorAddress1")) + ","
+                strTemp = IIf(IsDBNull(rsOnlineMySql.Item("DeductorAddress1")) = True, "", rsOnlineMySql.Item("DeductorAddress1"))
                 If IIf(IsDBNull(rsOnlineMySql.Item("DeductorAddress2")) = True, "", rsOnlineMySql.Item("DeductorAddress2")) <> "" Then
                     strTemp = strTemp + IIf(IsDBNull(rsOnlineMySql.Item("DeductorAddress2")) = True, "", rsOnlineMySql.Item("DeductorAddress2")) + ", "
                 End If
@@ -227,18 +227,18 @@ FormType:
                 txtEmployeeName.Text = IIf(IsDBNull(rsOnline.Item("DeducteeName")) = True, "", rsOnline.Item("DeducteeName"))
                 txtEmployeePAN.Text = IIf(IsDBNull(rsOnline.Item("DeducteePAN")) = True, "", rsOnline.Item("DeducteePAN"))
                 strTemp = ""
-                strTemp = IIf(IsDBNull(rsOnline.Item("Address1")) = True, "", rsOnline.Item("Address1")) + ","
+                strTemp = IIf(IsDBNull(rsOnline.Item("Address1")) = True, "", rsOnline.Item("Address1"))
                 If IIf(IsDBNull(rsOnline.Item("Address2")) = True, "", rsOnline.Item("Address2")) <> "" Then
-                    strTemp = strTemp + IIf(IsDBNull(rsOnline.Item("Address2")) = True, "", rsOnline.Item("Address2")) + ", "
+                    strTemp = strTemp + vbCrLf + IIf(IsDBNull(rsOnline.Item("Address2")) = True, "", rsOnline.Item("Address2"))
                 End If
                 If IIf(IsDBNull(rsOnline.Item("Address3")) = True, "", rsOnline.Item("Address3")) <> "" Then
-                    strTemp = strTemp + IIf(IsDBNull(rsOnline.Item("Address3")) = True, "", rsOnline.Item("Address3")) + ", "
+                    strTemp = strTemp + vbCrLf + IIf(IsDBNull(rsOnline.Item("Address3")) = True, "", rsOnline.Item("Address3"))
                 End If
                 If IIf(IsDBNull(rsOnline.Item("Address4")) = True, "", rsOnline.Item("Address4")) <> "" Then
-                    strTemp = strTemp + vbCrLf + IIf(IsDBNull(rsOnline.Item("Address4")) = True, "", rsOnline.Item("Address4")) + ", "
+                    strTemp = strTemp + vbCrLf + IIf(IsDBNull(rsOnline.Item("Address4")) = True, "", rsOnline.Item("Address4"))
                 End If
                 If IIf(IsDBNull(rsOnline.Item("Address5")) = True, "", rsOnline.Item("Address5")) <> "" Then
-                    strTemp = strTemp + IIf(IsDBNull(rsOnline.Item("Address5")) = True, "", rsOnline.Item("Address5"))
+                    strTemp = strTemp + vbCrLf + IIf(IsDBNull(rsOnline.Item("Address5")) = True, "", rsOnline.Item("Address5"))
                 End If
                 ' This runs after the header block, so a certificate row's dates replace the
                 ' header's PeriodFrom and PeriodTo. Keep the header query ahead of this one, or
@@ -249,8 +249,8 @@ FormType:
                 If IsDate(IIf(IsDBNull(rsOnline.Item("PeriodTo")) = True, "", rsOnline.Item("PeriodTo"))) Then
                     mskPeriodTo.Text = CDate(IIf(IsDBNull(rsOnline.Item("PeriodTo")) = True, "", rsOnline.Item("PeriodTo"))).ToString("dd/MM/yyyy")
                 End If
-                ' The employee address uses the same comma and line-break pattern as the employer
-                ' address, but without pincode, state, phone or email.
+                ' The employee address is shown one column to a line, as the save splits the box by
+                ' line breaks; unlike the employer's, it has no pincode, state, phone or email.
                 txtEmployeeAddress.Text = strTemp
             End If
             rsOnline.Close()
@@ -260,18 +260,18 @@ FormType:
                 txtEmployeeName.Text = IIf(IsDBNull(rsOnlineMySql.Item("DeducteeName")) = True, "", rsOnlineMySql.Item("DeducteeName"))
                 txtEmployeePAN.Text = IIf(IsDBNull(rsOnlineMySql.Item("DeducteePAN")) = True, "", rsOnlineMySql.Item("DeducteePAN"))
                 strTemp = ""
-                strTemp = IIf(IsDBNull(rsOnlineMySql.Item("Address1")) = True, "", rsOnlineMySql.Item("Address1")) + ","
+                strTemp = IIf(IsDBNull(rsOnlineMySql.Item("Address1")) = True, "", rsOnlineMySql.Item("Address1"))
                 If IIf(IsDBNull(rsOnlineMySql.Item("Address2")) = True, "", rsOnlineMySql.Item("Address2")) <> "" Then
-                    strTemp = strTemp + IIf(IsDBNull(rsOnlineMySql.Item("Address2")) = True, "", rsOnlineMySql.Item("Address2")) + ", "
+                    strTemp = strTemp + vbCrLf + IIf(IsDBNull(rsOnlineMySql.Item("Address2")) = True, "", rsOnlineMySql.Item("Address2"))
                 End If
                 If IIf(IsDBNull(rsOnlineMySql.Item("Address3")) = True, "", rsOnlineMySql.Item("Address3")) <> "" Then
-                    strTemp = strTemp + IIf(IsDBNull(rsOnlineMySql.Item("Address3")) = True, "", rsOnlineMySql.Item("Address3")) + ", "
+                    strTemp = strTemp + vbCrLf + IIf(IsDBNull(rsOnlineMySql.Item("Address3")) = True, "", rsOnlineMySql.Item("Address3"))
                 End If
                 If IIf(IsDBNull(rsOnlineMySql.Item("Address4")) = True, "", rsOnlineMySql.Item("Address4")) <> "" Then
-                    strTemp = strTemp + vbCrLf + IIf(IsDBNull(rsOnlineMySql.Item("Address4")) = True, "", rsOnlineMySql.Item("Address4")) + ", "
+                    strTemp = strTemp + vbCrLf + IIf(IsDBNull(rsOnlineMySql.Item("Address4")) = True, "", rsOnlineMySql.Item("Address4"))
                 End If
                 If IIf(IsDBNull(rsOnlineMySql.Item("Address5")) = True, "", rsOnlineMySql.Item("Address5")) <> "" Then
-                    strTemp = strTemp + IIf(IsDBNull(rsOnlineMySql.Item("Address5")) = True, "", rsOnlineMySql.Item("Address5"))
+                    strTemp = strTemp + vbCrLf + IIf(IsDBNull(rsOnlineMySql.Item("Address5")) = True, "", rsOnlineMySql.Item("Address5"))
                 End If
                 If IsDate(IIf(IsDBNull(rsOnlineMySql.Item("PeriodFrom")) = True, "", rsOnlineMySql.Item("PeriodFrom"))) Then
                     mskPeriodFrom.Text = CDate(IIf(IsDBNull(rsOnlineMySql.Item("PeriodFrom")) = True, "", rsOnlineMySql.Item("PeriodFrom"))).ToString("dd/MM/yyyy")

@@ -45,6 +45,43 @@ Public Class Form130Tests
         Deductor.CloseChildren()
     End Sub
 
+    ' A manual certificate's employer and employee addresses, saved, picked again in the saved list,
+    ' saved again and picked again, stay as typed, in the screen and in the tables (issue 45 item 6).
+    <Fact>
+    Public Sub ManualCertificate_AddressesUnchangedByReopenAndSave()
+        Dim no = Steps.Selected()
+        Dim employer = "5 MG ROAD, PUNE, Pin-411001"
+        Dim employee = "12 MG ROAD" & vbCrLf & "PUNE"
+        Dim certNo As String = Nothing
+        Dim open = Function(pick As Boolean)
+                       Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form16FY1819ToolStripMenuItem7").PerformClick()
+                       Dim f = Deductor.Child("frmForm130_16")
+                       Ctl(Of RadioButton)(f, "radManual").Checked = True
+                       If pick Then Ctl(Of ComboBox)(f, "cboCertificateList").SelectedValue = certNo
+                       Return f
+                   End Function
+        Ui.Run(Sub()
+                   Dim f = open(False)
+                   Ctl(Of Button)(f, "btnNew").PerformClick()
+                   Ctl(Of TextBox)(f, "txtEmployerAddress").Text = employer
+                   Ctl(Of TextBox)(f, "txtEmployeeName").Text = "ADDRESS EMPLOYEE"
+                   Ctl(Of TextBox)(f, "txtEmployeePAN").Text = "AAAPA1234A"
+                   Ctl(Of TextBox)(f, "txtEmployeeAddress").Text = employee
+                   Ctl(Of Button)(f, "btnSave").PerformClick()
+                   certNo = Ctl(Of TextBox)(f, "txtCertificateNo").Text
+                   f.Close()
+                   f = open(True)
+                   Ctl(Of Button)(f, "btnSave").PerformClick()
+                   f.Close()
+                   f = open(True)
+                   Assert.Equal(employer, Ctl(Of TextBox)(f, "txtEmployerAddress").Text)
+                   Assert.Equal(employee, Ctl(Of TextBox)(f, "txtEmployeeAddress").Text)
+               End Sub)
+        Assert.Equal(employer, CStr(Sql("Select DeductorAddress1 From TDS_TRACES_Certificate_FileHeader_16 Where AssesseeNo=" & no & " And FormType='16New-Manual'")))
+        Assert.Equal("12 MG ROAD|PUNE", CStr(Sql("Select Concat(Address1, '|', Address2) From TDS_TRACES_Certificate_Info_16 Where AssesseeNo=" & no & " And CertificateNo='" & certNo & "'")))
+        Deductor.CloseChildren()
+    End Sub
+
     <Fact>
     Public Sub CertificateFrom24Q_TakesTheAnnexureAndTheQuarterSavedThroughForm138()
         Dim no = Steps.Selected()
