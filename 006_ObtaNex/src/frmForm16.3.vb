@@ -74,23 +74,22 @@ Partial Public Class frmForm16
                 rdoData.Read()
                 txtEmployerName.Text = IIf(IsDBNull(rdoData("DeductorName")), "", rdoData("DeductorName"))
                 strDedducatorAddress = ""
-                ' Address1 always gets a comma, even when it is empty, and no space follows it.
-                ' Example: Address1 "12 Main Rd", Address2 "Sector 5", Address4 "Pune" and pincode
-                ' "411001" give "12 Main Rd,Sector 5, " and then, on a new line, "Pune,  - 411001
-                ' ".
-                strDedducatorAddress = IIf(IsDBNull(rdoData("DeductorAddress1")), "", rdoData("DeductorAddress1")) + ","
+                ' Address1 to Address5 are joined one to a line, skipping empty ones, so an
+                ' address saved whole in Address1 reads back unchanged. Example: Address1
+                ' "12 Main Rd", Address4 "Pune" and pincode "411001" give "12 Main Rd", then, on a
+                ' new line, "Pune - 411001  ".
+                strDedducatorAddress = IIf(IsDBNull(rdoData("DeductorAddress1")), "", rdoData("DeductorAddress1"))
                 If IIf(IsDBNull(rdoData("DeductorAddress2")), "", rdoData("DeductorAddress2")) <> "" Then
-                    strDedducatorAddress = strDedducatorAddress & IIf(IsDBNull(rdoData("DeductorAddress2")), "", rdoData("DeductorAddress2")) & ", "
+                    strDedducatorAddress = strDedducatorAddress & vbCrLf & IIf(IsDBNull(rdoData("DeductorAddress2")), "", rdoData("DeductorAddress2"))
                 End If
                 If IIf(IsDBNull(rdoData("DeductorAddress3")), "", rdoData("DeductorAddress3")) <> "" Then
-                    strDedducatorAddress = strDedducatorAddress & IIf(IsDBNull(rdoData("DeductorAddress3")), "", rdoData("DeductorAddress3")) & ", "
+                    strDedducatorAddress = strDedducatorAddress & vbCrLf & IIf(IsDBNull(rdoData("DeductorAddress3")), "", rdoData("DeductorAddress3"))
                 End If
                 If IIf(IsDBNull(rdoData("DeductorAddress4")), "", rdoData("DeductorAddress4")) <> "" Then
-                    ' Address4 always starts a new line. Address5 gets no trailing separator.
-                    strDedducatorAddress = strDedducatorAddress & Chr(13) + Chr(10) & IIf(IsDBNull(rdoData("DeductorAddress4")), "", rdoData("DeductorAddress4")) & ", "
+                    strDedducatorAddress = strDedducatorAddress & Chr(13) + Chr(10) & IIf(IsDBNull(rdoData("DeductorAddress4")), "", rdoData("DeductorAddress4"))
                 End If
                 If IIf(IsDBNull(rdoData("DeductorAddress5")), "", rdoData("DeductorAddress5")) <> "" Then
-                    strDedducatorAddress = strDedducatorAddress & IIf(IsDBNull(rdoData("DeductorAddress5")), "", rdoData("DeductorAddress5"))
+                    strDedducatorAddress = strDedducatorAddress & vbCrLf & IIf(IsDBNull(rdoData("DeductorAddress5")), "", rdoData("DeductorAddress5"))
                 End If
                 If IIf(IsDBNull(rdoData("DeductorPincode")), "", rdoData("DeductorPincode")) <> "" Then
                     strDedducatorAddress = strDedducatorAddress & " - " & IIf(IsDBNull(rdoData("DeductorPincode")), "", rdoData("DeductorPincode")) & "  "
@@ -149,18 +148,18 @@ Partial Public Class frmForm16
                 rdoMyData.Read()
                 txtEmployerName.Text = IIf(IsDBNull(rdoMyData("DeductorName")), "", rdoMyData("DeductorName"))
                 strDedducatorAddress = ""
-                strDedducatorAddress = IIf(IsDBNull(rdoMyData("DeductorAddress1")), "", rdoMyData("DeductorAddress1")) + ","
+                strDedducatorAddress = IIf(IsDBNull(rdoMyData("DeductorAddress1")), "", rdoMyData("DeductorAddress1"))
                 If IIf(IsDBNull(rdoMyData("DeductorAddress2")), "", rdoMyData("DeductorAddress2")) <> "" Then
-                    strDedducatorAddress = strDedducatorAddress & IIf(IsDBNull(rdoMyData("DeductorAddress2")), "", rdoMyData("DeductorAddress2")) & ", "
+                    strDedducatorAddress = strDedducatorAddress & vbCrLf & IIf(IsDBNull(rdoMyData("DeductorAddress2")), "", rdoMyData("DeductorAddress2"))
                 End If
                 If IIf(IsDBNull(rdoMyData("DeductorAddress3")), "", rdoMyData("DeductorAddress3")) <> "" Then
-                    strDedducatorAddress = strDedducatorAddress & IIf(IsDBNull(rdoMyData("DeductorAddress3")), "", rdoMyData("DeductorAddress3")) & ", "
+                    strDedducatorAddress = strDedducatorAddress & vbCrLf & IIf(IsDBNull(rdoMyData("DeductorAddress3")), "", rdoMyData("DeductorAddress3"))
                 End If
                 If IIf(IsDBNull(rdoMyData("DeductorAddress4")), "", rdoMyData("DeductorAddress4")) <> "" Then
-                    strDedducatorAddress = strDedducatorAddress & Chr(13) + Chr(10) & IIf(IsDBNull(rdoMyData("DeductorAddress4")), "", rdoMyData("DeductorAddress4")) & ", "
+                    strDedducatorAddress = strDedducatorAddress & Chr(13) + Chr(10) & IIf(IsDBNull(rdoMyData("DeductorAddress4")), "", rdoMyData("DeductorAddress4"))
                 End If
                 If IIf(IsDBNull(rdoMyData("DeductorAddress5")), "", rdoMyData("DeductorAddress5")) <> "" Then
-                    strDedducatorAddress = strDedducatorAddress & IIf(IsDBNull(rdoMyData("DeductorAddress5")), "", rdoMyData("DeductorAddress5"))
+                    strDedducatorAddress = strDedducatorAddress & vbCrLf & IIf(IsDBNull(rdoMyData("DeductorAddress5")), "", rdoMyData("DeductorAddress5"))
                 End If
                 If IIf(IsDBNull(rdoMyData("DeductorPincode")), "", rdoMyData("DeductorPincode")) <> "" Then
                     strDedducatorAddress = strDedducatorAddress & " - " & IIf(IsDBNull(rdoMyData("DeductorPincode")), "", rdoMyData("DeductorPincode")) & "  "

@@ -4,7 +4,8 @@
 ' through the report stand-in.
 Public Class Form16Tests
     ' A manual certificate's employee address, saved, reopened from the saved list and saved again
-    ' untouched, stays as typed, one line to a column (issue 41 item 6).
+    ' untouched, stays as typed, one line to a column (issue 41 item 6); the employer address stays
+    ' as typed in DeductorAddress1, with no comma added (issue 45 item 6).
     <Fact>
     Public Sub Form16_EmployeeAddressUnchangedByReopenAndSave()
         Dim no = NewAssessee()
@@ -20,6 +21,7 @@ Public Class Form16Tests
                    Field(Of Control)(f1, "txtEmployeeName").Text = "ADDRESS EMPLOYEE"
                    Field(Of Control)(f1, "txtEmployeePAN").Text = "AAAPA1234A"
                    Field(Of Control)(f1, "txtEmployeeAddress").Text = "12 MG ROAD" & vbCrLf & "PUNE"
+                   Field(Of Control)(f1, "txtEmployerAddress").Text = "5 FC ROAD" & vbCrLf & "PIN-411026"
                    Click(f1, "btnSave_Click")
                    f1.Close()
                End Sub)
@@ -30,6 +32,7 @@ Public Class Form16Tests
                    f2.Close()
                End Sub)
         Assert.Equal("12 MG ROAD|PUNE|", CStr(Sql("Select Concat(Address1, '|', Coalesce(Address2, ''), '|', Coalesce(Address3, '')) From TDS_TRACES_Certificate_Info_16 Where AssesseeNo=" & no & " And FormType='16-Manual'")))
+        Assert.Equal("5 FC ROAD" & vbCrLf & "PIN-411026", CStr(Sql("Select DeductorAddress1 From TDS_TRACES_Certificate_FileHeader_16 Where AssesseeNo=" & no & " And FormType='16-Manual'")))
     End Sub
 
     <Fact>
