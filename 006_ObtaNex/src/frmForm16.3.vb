@@ -74,22 +74,21 @@ Partial Public Class frmForm16
                 rdoData.Read()
                 txtEmployerName.Text = IIf(IsDBNull(rdoData("DeductorName")), "", rdoData("DeductorName"))
                 strDedducatorAddress = ""
-                ' Address1 to Address5 are joined one to a line, skipping empty ones, so an
-                ' address saved whole in Address1 reads back unchanged. Example: Address1
-                ' "12 Main Rd", Address4 "Pune" and pincode "411001" give "12 Main Rd", then, on a
-                ' new line, "Pune - 411001  ".
+                ' Address1 is shown as it stands: the save keeps the whole box there and "" in
+                ' Address2 to Address5.
                 strDedducatorAddress = IIf(IsDBNull(rdoData("DeductorAddress1")), "", rdoData("DeductorAddress1"))
                 If IIf(IsDBNull(rdoData("DeductorAddress2")), "", rdoData("DeductorAddress2")) <> "" Then
-                    strDedducatorAddress = strDedducatorAddress & vbCrLf & IIf(IsDBNull(rdoData("DeductorAddress2")), "", rdoData("DeductorAddress2"))
+                    strDedducatorAddress = strDedducatorAddress & IIf(IsDBNull(rdoData("DeductorAddress2")), "", rdoData("DeductorAddress2")) & ", "
                 End If
                 If IIf(IsDBNull(rdoData("DeductorAddress3")), "", rdoData("DeductorAddress3")) <> "" Then
-                    strDedducatorAddress = strDedducatorAddress & vbCrLf & IIf(IsDBNull(rdoData("DeductorAddress3")), "", rdoData("DeductorAddress3"))
+                    strDedducatorAddress = strDedducatorAddress & IIf(IsDBNull(rdoData("DeductorAddress3")), "", rdoData("DeductorAddress3")) & ", "
                 End If
                 If IIf(IsDBNull(rdoData("DeductorAddress4")), "", rdoData("DeductorAddress4")) <> "" Then
-                    strDedducatorAddress = strDedducatorAddress & Chr(13) + Chr(10) & IIf(IsDBNull(rdoData("DeductorAddress4")), "", rdoData("DeductorAddress4"))
+                    ' Address4 always starts a new line. Address5 gets no trailing separator.
+                    strDedducatorAddress = strDedducatorAddress & Chr(13) + Chr(10) & IIf(IsDBNull(rdoData("DeductorAddress4")), "", rdoData("DeductorAddress4")) & ", "
                 End If
                 If IIf(IsDBNull(rdoData("DeductorAddress5")), "", rdoData("DeductorAddress5")) <> "" Then
-                    strDedducatorAddress = strDedducatorAddress & vbCrLf & IIf(IsDBNull(rdoData("DeductorAddress5")), "", rdoData("DeductorAddress5"))
+                    strDedducatorAddress = strDedducatorAddress & IIf(IsDBNull(rdoData("DeductorAddress5")), "", rdoData("DeductorAddress5"))
                 End If
                 If IIf(IsDBNull(rdoData("DeductorPincode")), "", rdoData("DeductorPincode")) <> "" Then
                     strDedducatorAddress = strDedducatorAddress & " - " & IIf(IsDBNull(rdoData("DeductorPincode")), "", rdoData("DeductorPincode")) & "  "
@@ -150,16 +149,16 @@ Partial Public Class frmForm16
                 strDedducatorAddress = ""
                 strDedducatorAddress = IIf(IsDBNull(rdoMyData("DeductorAddress1")), "", rdoMyData("DeductorAddress1"))
                 If IIf(IsDBNull(rdoMyData("DeductorAddress2")), "", rdoMyData("DeductorAddress2")) <> "" Then
-                    strDedducatorAddress = strDedducatorAddress & vbCrLf & IIf(IsDBNull(rdoMyData("DeductorAddress2")), "", rdoMyData("DeductorAddress2"))
+                    strDedducatorAddress = strDedducatorAddress & IIf(IsDBNull(rdoMyData("DeductorAddress2")), "", rdoMyData("DeductorAddress2")) & ", "
                 End If
                 If IIf(IsDBNull(rdoMyData("DeductorAddress3")), "", rdoMyData("DeductorAddress3")) <> "" Then
-                    strDedducatorAddress = strDedducatorAddress & vbCrLf & IIf(IsDBNull(rdoMyData("DeductorAddress3")), "", rdoMyData("DeductorAddress3"))
+                    strDedducatorAddress = strDedducatorAddress & IIf(IsDBNull(rdoMyData("DeductorAddress3")), "", rdoMyData("DeductorAddress3")) & ", "
                 End If
                 If IIf(IsDBNull(rdoMyData("DeductorAddress4")), "", rdoMyData("DeductorAddress4")) <> "" Then
-                    strDedducatorAddress = strDedducatorAddress & Chr(13) + Chr(10) & IIf(IsDBNull(rdoMyData("DeductorAddress4")), "", rdoMyData("DeductorAddress4"))
+                    strDedducatorAddress = strDedducatorAddress & Chr(13) + Chr(10) & IIf(IsDBNull(rdoMyData("DeductorAddress4")), "", rdoMyData("DeductorAddress4")) & ", "
                 End If
                 If IIf(IsDBNull(rdoMyData("DeductorAddress5")), "", rdoMyData("DeductorAddress5")) <> "" Then
-                    strDedducatorAddress = strDedducatorAddress & vbCrLf & IIf(IsDBNull(rdoMyData("DeductorAddress5")), "", rdoMyData("DeductorAddress5"))
+                    strDedducatorAddress = strDedducatorAddress & IIf(IsDBNull(rdoMyData("DeductorAddress5")), "", rdoMyData("DeductorAddress5"))
                 End If
                 If IIf(IsDBNull(rdoMyData("DeductorPincode")), "", rdoMyData("DeductorPincode")) <> "" Then
                     strDedducatorAddress = strDedducatorAddress & " - " & IIf(IsDBNull(rdoMyData("DeductorPincode")), "", rdoMyData("DeductorPincode")) & "  "
