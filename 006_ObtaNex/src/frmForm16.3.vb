@@ -74,11 +74,9 @@ Partial Public Class frmForm16
                 rdoData.Read()
                 txtEmployerName.Text = IIf(IsDBNull(rdoData("DeductorName")), "", rdoData("DeductorName"))
                 strDedducatorAddress = ""
-                ' Address1 always gets a comma, even when it is empty, and no space follows it.
-                ' Example: Address1 "12 Main Rd", Address2 "Sector 5", Address4 "Pune" and pincode
-                ' "411001" give "12 Main Rd,Sector 5, " and then, on a new line, "Pune,  - 411001
-                ' ".
-                strDedducatorAddress = IIf(IsDBNull(rdoData("DeductorAddress1")), "", rdoData("DeductorAddress1")) + ","
+                ' Address1 is shown as it stands: the save keeps the whole box there and "" in
+                ' Address2 to Address5.
+                strDedducatorAddress = IIf(IsDBNull(rdoData("DeductorAddress1")), "", rdoData("DeductorAddress1"))
                 If IIf(IsDBNull(rdoData("DeductorAddress2")), "", rdoData("DeductorAddress2")) <> "" Then
                     strDedducatorAddress = strDedducatorAddress & IIf(IsDBNull(rdoData("DeductorAddress2")), "", rdoData("DeductorAddress2")) & ", "
                 End If
@@ -149,7 +147,7 @@ Partial Public Class frmForm16
                 rdoMyData.Read()
                 txtEmployerName.Text = IIf(IsDBNull(rdoMyData("DeductorName")), "", rdoMyData("DeductorName"))
                 strDedducatorAddress = ""
-                strDedducatorAddress = IIf(IsDBNull(rdoMyData("DeductorAddress1")), "", rdoMyData("DeductorAddress1")) + ","
+                strDedducatorAddress = IIf(IsDBNull(rdoMyData("DeductorAddress1")), "", rdoMyData("DeductorAddress1"))
                 If IIf(IsDBNull(rdoMyData("DeductorAddress2")), "", rdoMyData("DeductorAddress2")) <> "" Then
                     strDedducatorAddress = strDedducatorAddress & IIf(IsDBNull(rdoMyData("DeductorAddress2")), "", rdoMyData("DeductorAddress2")) & ", "
                 End If
