@@ -30,9 +30,8 @@ Partial Friend Class frmForm49A
             txtAOType.Text = IIf(IsDBNull(dtForm49A.Rows(0)("AOType")) = True, "", dtForm49A.Rows(0)("AOType"))
             txtRangeCode.Text = IIf(IsDBNull(dtForm49A.Rows(0)("RangeCode")) = True, "", dtForm49A.Rows(0)("RangeCode"))
             txtAONo.Text = IIf(IsDBNull(dtForm49A.Rows(0)("AONo")) = True, "", dtForm49A.Rows(0)("AONo"))
-            ' These choices only tick a box and never clear the others. A null or unmatched value
-            ' leaves whatever was ticked before. The saved text must match exactly, including the
-            ' dot in "Smt.".
+            ' These choices only tick a box and never clear the others; the pick clears the form
+            ' before it loads. The saved text must match exactly, including the dot in "Smt.".
             If IsDBNull(dtForm49A.Rows(0)("NamePrefix")) = False Then
                 If dtForm49A.Rows(0)("NamePrefix") = "Shri" Then
                     chkPrefix1.Checked = True

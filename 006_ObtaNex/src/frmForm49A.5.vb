@@ -11,6 +11,7 @@ Partial Friend Class frmForm49A
         If cboPendingPAN.SelectedIndex = -1 Then Exit Sub
         If cboPendingPAN.Text = "System.Data.DataRowView" Then Exit Sub
         If cboPendingPAN.Text = "" Then Exit Sub
+        ResetForm()
         lblID.Text = cboPendingPAN.Items(cboPendingPAN.SelectedIndex)(0).ToString()
         LoadForm49A()
 
@@ -272,7 +273,8 @@ errHandler:
         cboDOBProof.SelectedIndex = -1
         txtName.Text = ""
         txtCapacity.Text = ""
-        txtPlace.Text = ""
+        ' Place is not saved with the applicant: it is the client's city, as when the form opens.
+        txtPlace.Text = frmAssesseeIndex.txtCity.Text
 
         mskVerifyDate.Text = "__/__/____"
         chkPrefix1.Checked = False
@@ -293,6 +295,8 @@ errHandler:
         chkTransgender.Checked = False
         chkFathersName.Checked = False
         chkMothersName.Checked = False
+        chkMotherIsSingleParentYes.Checked = False
+        chkMotherIsSingleParentNo.Checked = False
 
         optCommAddr1.Checked = False
         optCommAddr2.Checked = False

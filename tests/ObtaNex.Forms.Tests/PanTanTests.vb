@@ -99,6 +99,37 @@ Public Class PanTanTests
         CloseForm("frmForm49A")
     End Sub
 
+    ' A picked 49A applicant shows only its own answers, not those of the one shown before.
+    <Fact>
+    Public Sub Form49A_PickedApplicant_ShowsOnlyItsOwnAnswers()
+        Dim f = OpenByMenu("PANFormToolStripMenuItem_Click", "frmForm49A")
+        Dim a = "A " & (DateTime.Now.Ticks Mod 100000).ToString(), b = "B" & a
+        Dim ticksOfA = {"chkSalary", "chkHouse", "chkBusiness", "chkRepPrefix1"}
+        Ui.Run(Sub()
+                   Press(f, "btnNew")
+                   SetText(f, "txtAbbreviation", a)
+                   For Each tick In ticksOfA
+                       Field(Of CheckBox)(f, tick).Checked = True
+                   Next
+                   Press(f, "btnSave")
+                   Press(f, "btnNew")
+                   SetText(f, "txtAbbreviation", b)
+                   Field(Of CheckBox)(f, "chkSexMale").Checked = True
+                   Field(Of CheckBox)(f, "chkOtherSource").Checked = True
+                   Press(f, "btnSave")
+               End Sub)
+        CloseForm("frmForm49A")
+        f = OpenByMenu("PANFormToolStripMenuItem_Click", "frmForm49A")
+        Ui.Run(Sub()
+                   Dim c = Field(Of ComboBox)(f, "cboPendingPAN")
+                   c.SelectedIndex = c.FindStringExact(a)
+                   c.SelectedIndex = c.FindStringExact(b)
+               End Sub)
+        Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error"))
+        Assert.False(Ui.Run(Function() ticksOfA.Any(Function(t) Field(Of CheckBox)(f, t).Checked)))
+        CloseForm("frmForm49A")
+    End Sub
+
     ' 49AA saves a ticked answer as its box's caption; the load reads "Yes" back as Yes.
     <Fact>
     Public Sub Form49AA_TickedYes_IsSavedAsYes()
