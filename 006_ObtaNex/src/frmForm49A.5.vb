@@ -11,7 +11,10 @@ Partial Friend Class frmForm49A
         If cboPendingPAN.SelectedIndex = -1 Then Exit Sub
         If cboPendingPAN.Text = "System.Data.DataRowView" Then Exit Sub
         If cboPendingPAN.Text = "" Then Exit Sub
+        ' Place is not saved with the applicant: it stays as it was.
+        Dim strPlace As String = txtPlace.Text
         ResetForm()
+        txtPlace.Text = strPlace
         lblID.Text = cboPendingPAN.Items(cboPendingPAN.SelectedIndex)(0).ToString()
         LoadForm49A()
 
@@ -273,8 +276,7 @@ errHandler:
         cboDOBProof.SelectedIndex = -1
         txtName.Text = ""
         txtCapacity.Text = ""
-        ' Place is not saved with the applicant: it is the client's city, as when the form opens.
-        txtPlace.Text = frmAssesseeIndex.txtCity.Text
+        txtPlace.Text = ""
 
         mskVerifyDate.Text = "__/__/____"
         chkPrefix1.Checked = False
