@@ -11,6 +11,10 @@ Partial Friend Class frmForm49A
         If cboPendingPAN.SelectedIndex = -1 Then Exit Sub
         If cboPendingPAN.Text = "System.Data.DataRowView" Then Exit Sub
         If cboPendingPAN.Text = "" Then Exit Sub
+        ' Place is not saved with the applicant: it stays as it was.
+        Dim strPlace As String = txtPlace.Text
+        ResetForm()
+        txtPlace.Text = strPlace
         lblID.Text = cboPendingPAN.Items(cboPendingPAN.SelectedIndex)(0).ToString()
         LoadForm49A()
 
@@ -293,6 +297,8 @@ errHandler:
         chkTransgender.Checked = False
         chkFathersName.Checked = False
         chkMothersName.Checked = False
+        chkMotherIsSingleParentYes.Checked = False
+        chkMotherIsSingleParentNo.Checked = False
 
         optCommAddr1.Checked = False
         optCommAddr2.Checked = False
