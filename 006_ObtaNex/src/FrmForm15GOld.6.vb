@@ -91,7 +91,7 @@ Partial Public Class FrmForm15GOld
 
             ' Schedule flags are stored in two forms. Without MySQL the column is compared with
             ' the text "True"; with MySQL it is compared with 1. A null flag leaves the checkbox
-            ' as it was, so it can keep a tick from an earlier record.
+            ' as it was; the pick handler clears the ticks with ResetForm before this load.
             If Not IsDBNull(dt.Rows(0)("chkSch1")) Then
                 If Not TaxPro_TDS.blnIsMySql Then
                     If dt.Rows(0)("chkSch1") = "True" Then

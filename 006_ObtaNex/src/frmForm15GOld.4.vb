@@ -290,6 +290,8 @@ err1:
 
         If cboSavedList.Text <> "" Then
 
+            ' The form is cleared first, so the picked entry shows only its own answers.
+            ResetForm()
             ' Item column 0 is ID, the first column in FillCombo's query. It must be set before
             ' the loaders run, because each one chooses its query from this label.
             lblID.Text = cboSavedList.Items(cboSavedList.SelectedIndex)(0).ToString

@@ -91,4 +91,33 @@ Public Class Form15GHTests
         Assert.Equal("OLD DECLARANT - " & pan, listed)
         CloseForm("FrmForm15GOld")
     End Sub
+
+    <Fact>
+    Public Sub Form15GOld_DeclarationPickedAfterAnother_ShowsAndSavesOnlyItsOwnTicks()
+        Dim no = TheAssessee()
+        Dim f = OpenByMenu("Form15GOldToolStripMenuItem_Click", "FrmForm15GOld")
+        Dim stamp = (DateTime.Now.Ticks Mod 10000).ToString("0000")
+        Dim declarants = {("ABCPL" & stamp & "L", "chkShedule1"), ("ABCPM" & stamp & "M", "chkShedule2")}
+        Ui.Run(Sub()
+                   For Each d In declarants
+                       Click(f, "btnNew_Click")
+                       SetText(f, "txtNameOfAssessee", "TICKED DECLARANT")
+                       SetText(f, "txtPAN", d.Item1)
+                       Field(Of CheckBox)(f, d.Item2).Checked = True
+                       Click(f, "btnSave_Click")
+                   Next
+               End Sub)
+        CloseForm("FrmForm15GOld")
+        f = OpenByMenu("Form15GOldToolStripMenuItem_Click", "FrmForm15GOld")
+        Dim firstTicked = Ui.Run(Function()
+                                     Dim saved = Field(Of ComboBox)(f, "cboSavedList")
+                                     saved.SelectedIndex = saved.FindStringExact("TICKED DECLARANT - " & declarants(0).Item1)
+                                     saved.SelectedIndex = saved.FindStringExact("TICKED DECLARANT - " & declarants(1).Item1)
+                                     Click(f, "btnSave_Click")
+                                     Return Field(Of CheckBox)(f, "chkShedule1").Checked
+                                 End Function)
+        Assert.False(firstTicked)
+        Assert.Equal(DBNull.Value, Sql("Select chkSch1 from TDS_Form15G where AssesseeNo=" & no & " and PAN='" & declarants(1).Item1 & "'"))
+        CloseForm("FrmForm15GOld")
+    End Sub
 End Class
