@@ -568,7 +568,7 @@ L1:
         r("TAN2") = txt15hTAN.Text
         r("Address2") = txt15HAddress.Text
         r("Email2") = txt15HEmail2.Text
-        r("Telephone2") = txt15HTelephone.Text
+        r("Telephone2") = txt15HTelephone2.Text
         r("STD2") = txt15HSTD2.Text
         r("Mobile2") = txt15HMobile2.Text
         r("Status2") = cmb15HStatus2.Text
@@ -599,10 +599,10 @@ L1:
 
         End If
         Connect.UpdateDataSet(strSelect, tbl)
-        ' This runs after UpdateDataSet so the new row's generated ID is already stored. lblID
-        ' then holds the highest ID for this FY and assessee, and the share and security saves use
-        ' it as ParentID.
-        GetMaxId()
+        ' Only a new row needs this, after UpdateDataSet so its generated ID is already stored.
+        ' lblID then holds the highest ID for this FY and assessee, and the share and security
+        ' saves use it as ParentID. An edited row keeps its own ID in lblID.
+        If isNewRow Then GetMaxId()
 
 L0:
         Exit Sub

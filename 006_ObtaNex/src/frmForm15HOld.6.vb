@@ -272,6 +272,9 @@ err_Renamed:
             Exit Sub
         End If
         If cbo15HSaved.Text = "" Then Exit Sub
+        ' The form is cleared first, so the picked declaration shows only its own ticks; the ID
+        ' is set after, since ResetForm makes it -1.
+        ResetForm()
         lblID.Text = cbo15HSaved.Items(cbo15HSaved.SelectedIndex)(0).ToString
         LoadForm15H()
         LoadForm15HShares()

@@ -77,6 +77,45 @@ Public Class Form15GHTests
     End Sub
 
     <Fact>
+    Public Sub Form15HOld_OlderDeclarationPicked_ShowsItsOwnTicksAndPhone_SavesInItsRow()
+        Dim no = TheAssessee()
+        Dim f = OpenByMenu("Form15HOldToolStripMenuItem_Click", "frmForm15HOld")
+        Dim stamp = (DateTime.Now.Ticks Mod 10000).ToString("0000")
+        Ui.Run(Sub()
+                   For Each d In {("FIRST DECLARANT", "ABCPU" & stamp & "U", {"Check1", "Check3"}), ("SECOND DECLARANT", "ABCPV" & stamp & "V", {"Check2"})}
+                       Click(f, "btnNew_Click")
+                       SetText(f, "txtNameOfAssessee", d.Item1)
+                       SetText(f, "txt15HPAN", d.Item2)
+                       SetText(f, "txt15HPlace", "PUNE")
+                       SetText(f, "txt15HTelephone2", "24681357")
+                       Field(Of FarPoint.Win.Spread.SheetView)(f, "spr15HShares_Sheet1").Cells(0, 0).Text = "100"
+                       For Each c In d.Item3
+                           Field(Of CheckBox)(f, c).Checked = True
+                       Next
+                       Click(f, "btnSave_Click")
+                   Next
+               End Sub)
+        CloseForm("frmForm15HOld")
+        f = OpenByMenu("Form15HOldToolStripMenuItem_Click", "frmForm15HOld")
+        Dim seen = Ui.Run(Function()
+                              Dim saved = Field(Of ComboBox)(f, "cbo15HSaved")
+                              saved.SelectedIndex = saved.FindStringExact("SECOND DECLARANT - ABCPV" & stamp & "V")
+                              saved.SelectedIndex = saved.FindStringExact("FIRST DECLARANT - ABCPU" & stamp & "U")
+                              Dim ticks = String.Join(",", {"Check1", "Check2", "Check3"}.Where(Function(c) Field(Of CheckBox)(f, c).Checked))
+                              Dim phone = Field(Of Control)(f, "txt15HTelephone2").Text
+                              SetText(f, "txt15HPlace", "MUMBAI")
+                              Click(f, "btnSave_Click")
+                              Click(f, "btnSave_Click")
+                              Return (ticks, phone)
+                          End Function)
+        Assert.Equal("Check1,Check3", seen.Item1)
+        Assert.Equal("24681357", seen.Item2)
+        Assert.Equal("PUNE", CStr(Sql("Select Place1 from TDS_Form15H where AssesseeNo=" & no & " and PAN='ABCPV" & stamp & "V'")))
+        Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error"))
+        CloseForm("frmForm15HOld")
+    End Sub
+
+    <Fact>
     Public Sub Form15GOld_SavedDeclaration_IsChosenInTheSavedList()
         TheAssessee()
         Dim f = OpenByMenu("Form15GOldToolStripMenuItem_Click", "FrmForm15GOld")
