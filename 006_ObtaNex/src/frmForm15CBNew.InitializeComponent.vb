@@ -706,13 +706,17 @@ Partial Class frmForm15CBNew
         Me.btnDeleteForm.Name = "btnDeleteForm"
         Me.txtAccountantState.Name = "txtAccountantState"
         Me.grpCAMaster.Name = "grpCAMaster"
+        Me.grpCAMaster.Visible = False
         Me.btnCancelCAMaster.Text = "Close Accountant Master"
         Me.btnCancelCAMaster.AutoSize = True
         Me.btnCancelCAMaster.Name = "btnCancelCAMaster"
+        Me.btnCancelCAMaster.Location = New System.Drawing.Point(200, 250)
         Me.btnSaveCAMaster.Text = "Save Accountant Master"
         Me.btnSaveCAMaster.AutoSize = True
         Me.btnSaveCAMaster.Name = "btnSaveCAMaster"
+        Me.btnSaveCAMaster.Location = New System.Drawing.Point(12, 250)
         Me.sprCAMaster.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprCAMaster_Sheet1})
+        Me.sprCAMaster.Location = New System.Drawing.Point(12, 20)
         Me.sprCAMaster.Size = New System.Drawing.Size(900, 220)
         Me.sprCAMaster.Name = "sprCAMaster"
         Me.sprCAMaster_Sheet1.DataAutoHeadings = False
@@ -776,6 +780,9 @@ Partial Class frmForm15CBNew
         Me.tab15CB.Controls.Add(Me.TabPage1)
         Me.tab15CB.Controls.Add(Me.TabPage2)
         Me.tab15CB.Controls.Add(Me.TabPage3)
+        Me.grpCAMaster.Controls.Add(Me.sprCAMaster)
+        Me.grpCAMaster.Controls.Add(Me.btnSaveCAMaster)
+        Me.grpCAMaster.Controls.Add(Me.btnCancelCAMaster)
         Me.pnlLayout.Controls.Add(Me.Label270)
         Me.pnlLayout.Controls.Add(Me.lblAssesseeNo)
         Me.pnlLayout.Controls.Add(Me.Label92)
@@ -972,7 +979,6 @@ Partial Class frmForm15CBNew
         Me.pnlLayout.Controls.Add(Me.Label52)
         Me.pnlLayout.Controls.Add(Me.txtLeft)
         Me.pnlLayout.Controls.Add(Me.Label49)
-        Me.pnlLayout.Controls.Add(Me.lblID)
         Me.pnlLayout.Controls.Add(Me.btnSave)
         Me.pnlLayout.Controls.Add(Me.btnPreview)
         Me.pnlLayout.Controls.Add(Me.btnClose)
@@ -993,9 +999,6 @@ Partial Class frmForm15CBNew
         Me.pnlLayout.Controls.Add(Me.Label103)
         Me.pnlLayout.Controls.Add(Me.sprValidation)
         Me.pnlLayout.Controls.Add(Me.Label104)
-        Me.pnlLayout.Controls.Add(Me.sprCAMaster)
-        Me.pnlLayout.Controls.Add(Me.btnSaveCAMaster)
-        Me.pnlLayout.Controls.Add(Me.btnCancelCAMaster)
         Me.pnlLayout.SetFlowBreak(Me.lnkInstruction, True)
         Me.pnlLayout.SetFlowBreak(Me.Label3, True)
         Me.pnlLayout.SetFlowBreak(Me.Label30, True)
@@ -1065,6 +1068,11 @@ Partial Class frmForm15CBNew
         Me.pnlLayout.AutoScroll = True
         Me.pnlLayout.Name = "pnlLayout"
         Me.ClientSize = New System.Drawing.Size(1000, 650)
+        ' The accountant master is shown over the page (btnMaster_Click places it). The hidden record
+        ' number is kept out of the scrolling panel: Mono lays the panel out again on each change of a
+        ' label's text, and a layout while scrolled down puts all its rows on its top line.
+        Me.Controls.Add(Me.grpCAMaster)
+        Me.Controls.Add(Me.lblID)
         Me.Controls.Add(Me.pnlLayout)
         Me.Name = "frmForm15CBNew"
         Me.Text = "Form 15CB"

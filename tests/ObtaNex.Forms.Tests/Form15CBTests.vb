@@ -51,4 +51,43 @@ Public Class Form15CBTests
         File.Delete(xml)
         CloseForm("frmForm15CBNew")
     End Sub
+
+    ' Issue 46: the accountant master shows over the page and hides after its save and on Close; the
+    ' accountant saved there comes back with its ID and a second save adds no copy. A save at the
+    ' foot of the scrolled page leaves the page laid out where it was.
+    <Fact>
+    Public Sub AccountantMaster_HidesAfterSaveAndSavesOnce()
+        Dim f = OpenByMenu("Form15CBNewToolStripMenuItem10_Click", "frmForm15CBNew")
+        Dim name = "CA " & (DateTime.Now.Ticks Mod 100000).ToString()
+        Dim grid = Ui.Run(Function() Field(Of Control)(f, "sprCAMaster"))
+        Dim sheet = Ui.Run(Function() Field(Of FarPoint.Win.Spread.SheetView)(f, "sprCAMaster_Sheet1"))
+        Dim row As Integer
+        Ui.Run(Sub()
+                   Press(f, "btnMaster")
+                   row = sheet.NonEmptyRowCount
+                   sheet.Cells(row, 1).Text = name
+                   Press(f, "btnSaveCAMaster")
+               End Sub)
+        Assert.False(Ui.Run(Function() grid.Visible), "master still shown after its save")
+        Ui.Run(Sub() Press(f, "btnMaster"))
+        Assert.True(Ui.Run(Function() grid.Visible))
+        Assert.Equal(CStr(Sql("Select ID from TDS_AccountantMaster where AccountantName='" & name & "'")), Ui.Run(Function() sheet.Cells(row, 0).Text))
+        Ui.Run(Sub() Press(f, "btnSaveCAMaster"))
+        Assert.Equal(1L, CLng(Sql("Select count(*) from TDS_AccountantMaster where AccountantName='" & name & "'")))
+        Ui.Run(Sub()
+                   Press(f, "btnMaster")
+                   Press(f, "btnCancelCAMaster")
+               End Sub)
+        Assert.False(Ui.Run(Function() grid.Visible), "master still shown after Close")
+        Dim save = Ui.Run(Function() Field(Of Control)(f, "btnSave"))
+        Dim top = Ui.Run(Function()
+                             SetText(f, "txtBeneficiaryName", name)
+                             CType(save.Parent, Object).ScrollControlIntoView(save)
+                             Return save.Top
+                         End Function)
+        Ui.Run(Sub() Press(f, "btnSave"))
+        Assert.Equal(top, Ui.Run(Function() save.Top))
+        Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error at"))
+        CloseForm("frmForm15CBNew")
+    End Sub
 End Class
