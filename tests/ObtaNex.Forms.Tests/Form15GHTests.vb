@@ -53,30 +53,6 @@ Public Class Form15GHTests
     End Sub
 
     <Fact>
-    Public Sub Form15HOld_DeclarationPickedInTheSavedList_GetsItsScheduleTickBack()
-        TheAssessee()
-        Dim f = OpenByMenu("Form15HOldToolStripMenuItem_Click", "frmForm15HOld")
-        Dim pan = "ABCPT" & (DateTime.Now.Ticks Mod 10000).ToString("0000") & "T"
-        Ui.Run(Sub()
-                   Click(f, "btnNew_Click")
-                   SetText(f, "txtNameOfAssessee", "DIVIDEND DECLARANT")
-                   SetText(f, "txt15HPAN", pan)
-                   Field(Of CheckBox)(f, "Check1").Checked = True
-                   Click(f, "btnSave_Click")
-               End Sub)
-        CloseForm("frmForm15HOld")
-        f = OpenByMenu("Form15HOldToolStripMenuItem_Click", "frmForm15HOld")
-        Dim ticked = Ui.Run(Function()
-                                Dim saved = Field(Of ComboBox)(f, "cbo15HSaved")
-                                saved.SelectedIndex = saved.FindStringExact("DIVIDEND DECLARANT - " & pan)
-                                Return Field(Of CheckBox)(f, "Check1").Checked
-                            End Function)
-        Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error"))
-        Assert.True(ticked)
-        CloseForm("frmForm15HOld")
-    End Sub
-
-    <Fact>
     Public Sub Form15HOld_OlderDeclarationPicked_ShowsItsOwnTicksAndPhone_SavesInItsRow()
         Dim no = TheAssessee()
         Dim f = OpenByMenu("Form15HOldToolStripMenuItem_Click", "frmForm15HOld")
