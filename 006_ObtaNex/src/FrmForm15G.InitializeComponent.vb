@@ -464,7 +464,7 @@ Partial Class FrmForm15G
         ' the income grid), the verification, Part II (the payer), each part on lines of its own; the
         ' buttons and margins follow.
         Dim income = Pair(Me.Label24, Me.txtForm15GAgrIncome), signed = Pair(Me.Label45, Me.txtDate)
-        Me.pnlLayout.Controls.AddRange(New System.Windows.Forms.Control() {Pair(Me.Label4, Me.cboSavedList), Pair(Me.Label3, Me.optAssesseeIndex, Me.optDeducteDetails, Me.cboNameOfAssessee), Me.chkCorporate, Me.chkPrintSchedule, Me.CheckBox1, Me.lblFY, Me.lblAY, Me.lblAssesseeNo, Me.lblID, Me.tab15G, Me.Label1})
+        Me.pnlLayout.Controls.AddRange(New System.Windows.Forms.Control() {Pair(Me.Label4, Me.cboSavedList), Pair(Me.Label3, Me.optAssesseeIndex, Me.optDeducteDetails, Me.cboNameOfAssessee), Me.chkCorporate, Me.chkPrintSchedule, Me.CheckBox1, Me.lblFY, Me.lblAY, Me.lblAssesseeNo, Me.tab15G, Me.Label1})
         Me.pnlLayout.Controls.AddRange(New System.Windows.Forms.Control() {Pair(Me.Label2, Me.txtNameOfAssessee), Pair(Me.Label5, Me.txtPAN), Pair(Me.Label7, Me.cmbStatus), Pair(Me.Label15, Me.txtPY), Pair(Me.Label22, Me.txtResStatus), Pair(Me.Label9, Me.txtFlat), Pair(Me.Label20, Me.txtPremises), Pair(Me.Label21, Me.txtRoad), Pair(Me.Label8, Me.txtArea), Pair(Me.Label18, Me.txtCity), Pair(Me.Label12, Me.cboState), Pair(Me.Label6, Me.txtPIN), Pair(Me.Label10, Me.txtEmail), Pair(Me.Label16, Me.txtSTD), Pair(Me.Label19, Me.txtTelephone), Pair(Me.Label17, Me.txtMobile), Pair(Me.Label84, Me.cboAssessedToTax), Pair(Me.Label11, Me.txtLatestAY), Pair(Me.Label30, Me.txtEstimatedIncomeForDeclaration), Pair(Me.Label13, Me.txtEstimatedTotalIncomeOfPY), Pair(Me.Label23, Me.txtTotalNoOfForm15G), income, Me.Label82, Me.sprIncome})
         Me.pnlLayout.Controls.AddRange(New System.Windows.Forms.Control() {Pair(Me.Label40, Me.txtName), Pair(Me.Label44, Me.txtEndingYear), Pair(Me.Label43, Me.txtAssessementyearD), Pair(Me.Label42, Me.txtPreviousYear), Pair(Me.Label41, Me.txtAssessementYear2), Pair(Me.Label101, Me.txtPlace), signed, Me.Label102})
         Me.pnlLayout.Controls.AddRange(New System.Windows.Forms.Control() {Pair(Me.Label51, Me.txtNameOfPerson), Pair(Me.Label25, Me.txtUINo), Pair(Me.Label55, Me.txtPanOfPerson), Pair(Me.Label50, Me.txtAddress), Pair(Me.Label58, Me.txtTANOfPerson), Pair(Me.Label52, Me.txtEmail2), Pair(Me.Label59, Me.txtSTD2), Pair(Me.Label60, Me.txtTelephone2), Pair(Me.Label56, Me.txtMobile2), Pair(Me.Label53, Me.txtAmountOfIncomePaid), Pair(Me.Label57, Me.txtDateOfDeclarationReceived), Pair(Me.Label67, Me.txtDateofIncomeCredited), Pair(Me.Label66, Me.txtPlace2), Pair(Me.Label68, Me.txtDate2)})
@@ -475,6 +475,9 @@ Partial Class FrmForm15G
         Me.pnlLayout.AutoScroll = True
         Me.pnlLayout.Name = "pnlLayout"
         Me.ClientSize = New System.Drawing.Size(1000, 650)
+        ' The hidden record number stands outside the scrolling panel, as on Form 15CB: a change of
+        ' its text while the panel is scrolled down would put all the panel's rows on its top line.
+        Me.Controls.Add(Me.lblID)
         Me.Controls.Add(Me.pnlLayout)
         Me.Name = "FrmForm15G"
         Me.Text = "Form 15G"

@@ -648,7 +648,7 @@ Partial Class FrmForm15GOld
         ' Each schedule's title stands over its grid, its total and print button under it, each on a
         ' line of its own.
         Dim pick = Pair(Me.Label38, Me.cboSchedule)
-        Me.pnlLayout.Controls.AddRange(New System.Windows.Forms.Control() {Pair(Me.Label4, Me.cboSavedList), Pair(Me.Label3, Me.optAssesseeIndex, Me.optDeducteDetails, Me.cboNameOfAssessee), Me.chkCorporate, Pair(Me.Label1, Me.lblAY), Pair(Me.Label106, Me.lblFY), Me.lblAssesseeNo, Me.lblID, Me.tab15G,
+        Me.pnlLayout.Controls.AddRange(New System.Windows.Forms.Control() {Pair(Me.Label4, Me.cboSavedList), Pair(Me.Label3, Me.optAssesseeIndex, Me.optDeducteDetails, Me.cboNameOfAssessee), Me.chkCorporate, Pair(Me.Label1, Me.lblAY), Pair(Me.Label106, Me.lblFY), Me.lblAssesseeNo, Me.tab15G,
             Pair(Me.Label2, Me.txtNameOfAssessee), Pair(Me.Label5, Me.txtPAN), Pair(Me.Label9, Me.txtFlat), Pair(Me.Label20, Me.txtPremises), Pair(Me.Label21, Me.txtRoad), Pair(Me.Label8, Me.txtArea), Pair(Me.Label18, Me.txtCity), Pair(Me.Label14, Me.cmbState), Pair(Me.Label6, Me.txtPIN), Pair(Me.Label10, Me.txtEmail), Pair(Me.Label16, Me.txtSTD), Pair(Me.Label19, Me.txtTelephone), Pair(Me.Label17, Me.txtMobile), Pair(Me.Label7, Me.cmbStatus), Pair(Me.Label22, Me.txtresi), Pair(Me.Label12, Me.txtNameOfBusiness), Pair(Me.Label13, Me.txtWard), Pair(Me.Label15, Me.txtLastAssessement),
             Pair(Me.Label28, Me.txtAOCode, Me.txtAOType, Me.txtRangeCode, Me.txtAONo), Pair(Me.Label11, Me.txtPresentWard), Pair(Me.Label29, Me.txtPAOCode, Me.txtPAOType, Me.txtPRangeCode, Me.txtPAONo), Pair(Me.Label30, Me.txtJurisdictional), Pair(Me.Label27, Me.txtEstimatedTotalIncomeFromSources), Me.chkShedule1, Me.chkShedule2, Me.chkShedule3, Me.chkShedule4, Me.chkShedule5, Pair(Me.Label31, Me.txtETotalIncome),
             pick, Me.Label33, Me.sprShares, Pair(Me.Label39, Me.txtFaceValueTotal), Me.cmdPrintSchedule1, Me.Label34, Me.sprSecurities, Pair(Me.Label79, Me.txtSecuritiesAmtTotal), Me.cmdPrintSchedule2, Me.Label35, Me.sprSums, Pair(Me.Label71, Me.txtSumsAmtTotal), Me.cmdPrintSchedule3, Me.Label36, Me.sprUnits, Pair(Me.Label78, Me.txtUnitsIncomeTotal), Me.cmdPrintSchedule4, Me.Label37, Me.SprAccount, Pair(Me.Label80, Me.txtAccountsAmtTotal), Me.cmdPrintSchedule5, Me.chkPrintSchedule,
@@ -661,6 +661,9 @@ Partial Class FrmForm15GOld
         Me.pnlLayout.AutoScroll = True
         Me.pnlLayout.Name = "pnlLayout"
         Me.ClientSize = New System.Drawing.Size(1000, 650)
+        ' The hidden record number stands outside the scrolling panel, as on Form 15CB: a change of
+        ' its text while the panel is scrolled down would put all the panel's rows on its top line.
+        Me.Controls.Add(Me.lblID)
         Me.Controls.Add(Me.pnlLayout)
         Me.Name = "FrmForm15GOld"
         Me.Text = "Form 15G (Old)"

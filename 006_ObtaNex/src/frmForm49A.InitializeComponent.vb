@@ -1086,7 +1086,7 @@ Partial Class frmForm49A
         Row(Pair(Me.Label71, Me.txtRepFlat), Pair(Me.Label72, Me.txtRepPremises), Pair(Me.Label73, Me.txtRepPO), Pair(Me.Label74, Me.txtRepTaluka), Pair(Me.Label75, Me.txtRepDist), Pair(Me.Label76, Me.txtRepState), Pair(Me.Label77, Me.txtRepPIN), Me.cmdRepAddFill1)
         Row(Me.Label79, Pair(Me.Label78, Me.cboProofIdentity), Pair(Me.Label80, Me.cboProofAddress), Pair(Me.Label81, Me.cboDOBProof))
         Row(Me.Label82, Pair(Me.Label83, Me.txtName), Pair(Me.Label85, Me.txtCapacity), Pair(Me.Label86, Me.txtPlace), Pair(Me.Label87, Me.mskVerifyDate))
-        Row(Me.lblID, Me.lblAssesseeNo, Me.btnNew, Me.btnSave, Me.btnPreview, Me.btnPrint, Me.btnDeleteForm, Me.btnOnlineForm, Me.btnInstruction, Me.btnBlankForm, Me.btnAnnexureABC, Me.btnClose)
+        Row(Me.lblAssesseeNo, Me.btnNew, Me.btnSave, Me.btnPreview, Me.btnPrint, Me.btnDeleteForm, Me.btnOnlineForm, Me.btnInstruction, Me.btnBlankForm, Me.btnAnnexureABC, Me.btnClose)
         Row(Me.radA, Me.radB, Me.radC, Me.btnSaveAnnexure, Me.btnPreviewAnnexure, Me.btnPrintAnnexure, Me.btnCloseAnnexure)
         Row(Me.Label90, Pair(Me.Label91, Me.txtAVerName), Pair(Me.Label92, Me.txtAVFather), Pair(Me.Label94, Me.txtAName), Pair(Me.Label95, Me.txtAFatherName), Pair(Me.Label96, Me.mskADOB), Pair(Me.Label97, Me.txtAResAddress), Pair(Me.Label98, Me.txtAOfficeAddress), Pair(Me.Label99, Me.txtAPreviousName))
         Row(Me.Label100, Pair(Me.Label102, Me.txtAIssuerName), Pair(Me.Label103, Me.txtAIssuerDesignation), Pair(Me.Label104, Me.txtADepartment), Pair(Me.Label105, Me.txtAIDCardNo), Pair(Me.Label101, Me.txtAIssuerAddress), Pair(Me.Label106, Me.txtATelephone), Pair(Me.Label107, Me.txtAMobile), Pair(Me.Label109, Me.txtAPlace), Pair(Me.Label110, Me.mskADate))
@@ -1099,6 +1099,9 @@ Partial Class frmForm49A
         Me.pnlLayout.AutoScroll = True
         Me.pnlLayout.Name = "pnlLayout"
         Me.ClientSize = New System.Drawing.Size(1000, 650)
+        ' The hidden record number stands outside the scrolling panel, as on Form 15CB: a change of
+        ' its text while the panel is scrolled down would put all the panel's rows on its top line.
+        Me.Controls.Add(Me.lblID)
         Me.Controls.Add(Me.pnlLayout)
         Me.Name = "frmForm49A"
         Me.Text = "PAN Form 49A"

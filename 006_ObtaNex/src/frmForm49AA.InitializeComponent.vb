@@ -832,13 +832,16 @@ Partial Class frmForm49AA
             Pair(Me.Label65, Me.chkRepPrefix1, Me.chkRepPrefix2, Me.chkRepPrefix3, Me.chkRepPrefix4), Pair(Me.Label67, Me.txtRepLastName), Pair(Me.Label68, Me.txtRepFirstName), Pair(Me.Label69, Me.txtRepMiddleName), Pair(Me.Label71, Me.txtRepFlat), Pair(Me.Label72, Me.txtRepPremises), Pair(Me.Label73, Me.txtRepPO), Pair(Me.Label74, Me.txtRepTaluka), Pair(Me.Label75, Me.txtRepDist), Pair(Me.Label76, Me.cboRepState), Pair(Me.Label77, Me.txtRepPIN),
             Pair(Me.Label78, Me.cboProofIdentity), Pair(Me.Label79, Me.cboProofAddress), Pair(Me.Label80, Me.txtMandatoryCertificates), Pair(Me.Label83, Me.cboMaritalStatus), Pair(Me.Label84, Me.cboCitizenshipStatus), Pair(Me.Label81, Me.txtCountryofCitizenship), Pair(Me.Label85, Me.cboOccupationDetails),
             Pair(Me.Label86, Me.chkPrivateCompany, Me.chkPublicCompany, Me.chkBodyCorporate, Me.chkCharitableOrg, Me.chkNonGovOrg, Me.chkFinancialIns), Pair(Me.Label89, Me.chkStockExchangeYes, Me.chkStockExchangeNo), Pair(Me.Label90, Me.txtStockExchange), Pair(Me.Label87, Me.txtGrossINR), Pair(Me.Label88, Me.txtNetwoth), Pair(Me.Label91, Me.chkControlYes, Me.chkControlNo), Pair(Me.Label94, Me.chkForeignExchangeYes, Me.chkForeignExchangeNo), Pair(Me.Label95, Me.chkGamingYes, Me.chkGamingNo), Pair(Me.Label96, Me.chkPawningYes, Me.chkPawningNo), Pair(Me.Label93, Me.chkPoliticalYes, Me.chkPoliticalNo), Pair(Me.Label97, Me.chkRelatedPoliticalYes, Me.chkRelatedPoliticalNo), Pair(Me.Label99, Me.txtTIN),
-            Pair(Me.Label104, Me.txtName), Pair(Me.Label103, Me.txtCapacity), Pair(Me.Label102, Me.txtPlace), Pair(Me.Label101, Me.mskVerifyDate), Me.lblID, Me.lblAssesseeNo,
+            Pair(Me.Label104, Me.txtName), Pair(Me.Label103, Me.txtCapacity), Pair(Me.Label102, Me.txtPlace), Pair(Me.Label101, Me.mskVerifyDate), Me.lblAssesseeNo,
             Me.btnNew, Me.btnSave, Me.btnPreview, Me.btnPrint, Me.btnDeleteForm, Me.btnAnnexureABC, Me.btnInstruction, Me.btnClose, Pair(Me.Label106, Me.txtLeft), Pair(Me.Label107, Me.txtTop),
             Pair(Me.Label111, Me.txt1Type), Pair(Me.Label112, Me.txt1CertifyingName), Pair(Me.Label113, Me.txt1Capacity), Pair(Me.Label114, Me.txt1Place), Pair(Me.Label115, Me.msk1Date), Pair(Me.Label116, Me.txt1BankAddress), Me.btnSaveAnnexure, Me.btnPreviewAnnexure, Me.btnPrintAnnexure, Me.btnCloseAnnexure})
         Me.pnlLayout.Dock = System.Windows.Forms.DockStyle.Fill
         Me.pnlLayout.AutoScroll = True
         Me.pnlLayout.Name = "pnlLayout"
         Me.ClientSize = New System.Drawing.Size(1000, 650)
+        ' The hidden record number stands outside the scrolling panel, as on Form 15CB: a change of
+        ' its text while the panel is scrolled down would put all the panel's rows on its top line.
+        Me.Controls.Add(Me.lblID)
         Me.Controls.Add(Me.pnlLayout)
         Me.Name = "frmForm49AA"
         Me.Text = "PAN Form 49AA"
