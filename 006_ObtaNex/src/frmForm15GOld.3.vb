@@ -462,7 +462,7 @@ Err_Renamed:
 
     ''' <summary>
     ''' Ensures the table exists, loads the record named by lblID or starts a new one, copies every
-    ''' field from the form, writes it, then refreshes lblID.
+    ''' field from the form, writes it, then sets lblID for a new row.
     ''' </summary>
     Private Sub SaveForm15G()
         On Error GoTo Err_Renamed
@@ -566,13 +566,11 @@ Err_Renamed:
             objTable.Rows.Add(objRow)
             blnNewRecord = True
         End If
-        ' The write comes before GetMaxId so a newly inserted row's identity is already in the
-        ' table when the maximum is read.
         Call UpdateDataSet(strSQL, objTable)
-        ' Afterwards lblID holds the highest ID among this FY and assessee's rows.
-        ' SaveForm15GShares and SaveForm15GSecurities read lblID for ParentID, so their rows link
-        ' to whatever ID this leaves.
-        Call GetMaxId()
+        ' Only a new row needs this, after UpdateDataSet so its generated ID is already stored.
+        ' lblID then holds the highest ID for this FY and assessee, and the share and security
+        ' saves use it as ParentID. An edited row keeps its own ID in lblID.
+        If blnNewRecord Then Call GetMaxId()
 Exit_Err_Renamed:
         Exit Sub
 

@@ -108,7 +108,7 @@ Public Class Form15GHTests
     End Sub
 
     <Fact>
-    Public Sub Form15GOld_DeclarationPickedAfterAnother_ShowsAndSavesOnlyItsOwnTicks()
+    Public Sub Form15GOld_OlderDeclarationPicked_ShowsOnlyItsOwnTicks_SavesInItsRow()
         Dim no = TheAssessee()
         Dim f = OpenByMenu("Form15GOldToolStripMenuItem_Click", "FrmForm15GOld")
         Dim stamp = (DateTime.Now.Ticks Mod 10000).ToString("0000")
@@ -119,20 +119,27 @@ Public Class Form15GHTests
                        SetText(f, "txtNameOfAssessee", "TICKED DECLARANT")
                        SetText(f, "txtPAN", d.Item1)
                        Field(Of CheckBox)(f, d.Item2).Checked = True
+                       Field(Of FarPoint.Win.Spread.SheetView)(f, "sprShares_Sheet1").Cells(0, 0).Text = "100"
                        Click(f, "btnSave_Click")
                    Next
                End Sub)
         CloseForm("FrmForm15GOld")
         f = OpenByMenu("Form15GOldToolStripMenuItem_Click", "FrmForm15GOld")
-        Dim firstTicked = Ui.Run(Function()
-                                     Dim saved = Field(Of ComboBox)(f, "cboSavedList")
-                                     saved.SelectedIndex = saved.FindStringExact("TICKED DECLARANT - " & declarants(0).Item1)
-                                     saved.SelectedIndex = saved.FindStringExact("TICKED DECLARANT - " & declarants(1).Item1)
-                                     Click(f, "btnSave_Click")
-                                     Return Field(Of CheckBox)(f, "chkShedule1").Checked
-                                 End Function)
-        Assert.False(firstTicked)
-        Assert.Equal(DBNull.Value, Sql("Select chkSch1 from TDS_Form15G where AssesseeNo=" & no & " and PAN='" & declarants(1).Item1 & "'"))
+        Dim seen = Ui.Run(Function()
+                              Dim saved = Field(Of ComboBox)(f, "cboSavedList")
+                              saved.SelectedIndex = saved.FindStringExact("TICKED DECLARANT - " & declarants(1).Item1)
+                              saved.SelectedIndex = saved.FindStringExact("TICKED DECLARANT - " & declarants(0).Item1)
+                              Dim id = Field(Of Control)(f, "lblID").Text
+                              SetText(f, "txtNameOfBusiness", "NEW BUSINESS")
+                              Click(f, "btnSave_Click")
+                              Click(f, "btnSave_Click")
+                              Return (Field(Of CheckBox)(f, "chkShedule2").Checked, id, Field(Of Control)(f, "lblID").Text)
+                          End Function)
+        Assert.False(seen.Item1)
+        Assert.Equal(seen.Item2, seen.Item3)
+        Assert.Equal(DBNull.Value, Sql("Select chkSch2 from TDS_Form15G where AssesseeNo=" & no & " and PAN='" & declarants(0).Item1 & "'"))
+        Assert.True(CBool(Sql("Select chkSch2 from TDS_Form15G where AssesseeNo=" & no & " and PAN='" & declarants(1).Item1 & "'")))
+        Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error"))
         CloseForm("FrmForm15GOld")
     End Sub
 End Class
