@@ -359,6 +359,7 @@ L1:     MsgBox("Error at frmForm15H : Fillcombo " & vbCrLf & Err.Description, Ms
         ' The button stays disabled during the saves so a second click cannot start another save.
         ' L0 enables it again on both the success and error paths.
         btnSave.Enabled = False
+        Dim blnNewRecord As Boolean = (lblID.Text = "" Or lblID.Text = "-1")
         ' The declaration itself is saved before its five detail grids.
         SaveForm15H()
         SaveForm15HShares()
@@ -366,9 +367,9 @@ L1:     MsgBox("Error at frmForm15H : Fillcombo " & vbCrLf & Err.Description, Ms
         SaveForm15HSums()
         SaveForm15HUnits()
         SaveForm15HAccounts()
-        ' An lblID of "" or "-1" means no saved declaration was loaded. The saved list is then
-        ' reloaded and its last item selected.
-        If lblID.Text = "" Or lblID.Text = "-1" Then
+        ' An lblID of "" or "-1" before the save meant a new declaration (SaveForm15H has set lblID
+        ' since). The saved list is then reloaded and its last item selected.
+        If blnNewRecord Then
             FillCombo()
             cbo15HSaved.SelectedIndex = cbo15HSaved.Items.Count - 1
         End If

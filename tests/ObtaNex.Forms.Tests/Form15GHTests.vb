@@ -92,6 +92,29 @@ Public Class Form15GHTests
     End Sub
 
     <Fact>
+    Public Sub Form15HOld_NewDeclarationSavedTwice_KeepsOneShareAndSecurityRow()
+        Dim no = TheAssessee()
+        Dim f = OpenByMenu("Form15HOldToolStripMenuItem_Click", "frmForm15HOld")
+        Dim pan = "ABCPW" & (DateTime.Now.Ticks Mod 10000).ToString("0000") & "W"
+        Dim listed = Ui.Run(Function()
+                                Click(f, "btnNew_Click")
+                                SetText(f, "txtNameOfAssessee", "TWICE SAVED")
+                                SetText(f, "txt15HPAN", pan)
+                                Field(Of FarPoint.Win.Spread.SheetView)(f, "spr15HShares_Sheet1").Cells(0, 0).Text = "100"
+                                Field(Of FarPoint.Win.Spread.SheetView)(f, "spr15HSecurities_Sheet1").Cells(0, 0).Text = "BONDS"
+                                Click(f, "btnSave_Click")
+                                Click(f, "btnSave_Click")
+                                Return Field(Of ComboBox)(f, "cbo15HSaved").Text
+                            End Function)
+        Dim id = Sql("Select ID from TDS_Form15H where AssesseeNo=" & no & " and PAN='" & pan & "'")
+        For Each t In {"TDS_Form15HShares", "TDS_Form15HSecurities"}
+            Assert.Equal(1L, CLng(Sql("Select Count(*) from " & t & " where ParentID=" & id.ToString)))
+        Next
+        Assert.Equal("TWICE SAVED - " & pan, listed)
+        CloseForm("frmForm15HOld")
+    End Sub
+
+    <Fact>
     Public Sub Form15GOld_SavedDeclaration_IsChosenInTheSavedList()
         TheAssessee()
         Dim f = OpenByMenu("Form15GOldToolStripMenuItem_Click", "FrmForm15GOld")
