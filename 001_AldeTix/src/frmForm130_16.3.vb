@@ -66,6 +66,7 @@ Partial Public Class frmForm130_16
                   "[CommutedPension10of10A] [float] NULL," &
                   "[LeaveEncashment10Of10AA] [float] NULL," &
                   "[HRA10of13A] [float] NULL," &
+                  "[OtherSplAllow10of14] [float] NULL," &
                    "[OtherSection10Exempt] [float] NULL," &
                     "[Deduction10] [float] NULL," &
                    "[CurrEmployerSalaryAfterUnderSec10Ded] [float] NULL," &
@@ -113,6 +114,7 @@ Partial Public Class frmForm130_16
                    "[Relief89] [float] NULL," &
                    "[BalanceTaxPayable] [float] NULL," &
                    "[TDSCurrEmployer] [float] NULL," &
+                   "[OtherTDSTCS] [float] NULL," &
                    "[TDSPrevEmployer] [float] NULL," &
                    "[TotalTDS] [float] NULL," &
                    "[BalanceRefund] [float] NULL," &
@@ -160,6 +162,7 @@ Partial Public Class frmForm130_16
                   "CommutedPension10of10A Double NULL," &
                   "LeaveEncashment10Of10AA Double NULL," &
                   "HRA10of13A Double NULL," &
+                  "OtherSplAllow10of14 Double NULL," &
                   "OtherSection10Exempt Double NULL," &
                   "Deduction10 Double NULL," &
                   "CurrEmployerSalaryAfterUnderSec10Ded Double NULL," &
@@ -207,6 +210,7 @@ Partial Public Class frmForm130_16
                   "Relief89 Double NULL," &
                   "BalanceTaxPayable Double NULL," &
                   "TDSCurrEmployer Double NULL," &
+                  "OtherTDSTCS Double NULL," &
                   "TDSPrevEmployer Double NULL," &
                   "TotalTDS Double NULL," &
                   "BalanceRefund Double NULL," &

@@ -47,9 +47,13 @@ Public Class Form130Tests
 
     ' A manual certificate's employer and employee addresses, saved, picked again in the saved list,
     ' saved again and picked again, stay as typed, in the screen and in the tables (issue 45 item 6).
+    ' On a fresh database, where the form first creates the Part B table, the salary typed in
+    ' Part B is saved with no error and comes back too (issue 49 item 3).
     <Fact>
-    Public Sub ManualCertificate_AddressesUnchangedByReopenAndSave()
+    Public Sub ManualCertificate_AddressesAndSalaryUnchangedByReopenAndSave()
         Dim no = Steps.Selected()
+        Sql("Drop Table If Exists TDS_TRACES_Form_16New_PartB")
+        Ui.Messages.Clear()
         Dim employer = "5 MG ROAD, PUNE, Pin-411001"
         Dim employee = "12 MG ROAD" & vbCrLf & "PUNE"
         Dim certNo As String = Nothing
@@ -67,6 +71,7 @@ Public Class Form130Tests
                    Ctl(Of TextBox)(f, "txtEmployeeName").Text = "ADDRESS EMPLOYEE"
                    Ctl(Of TextBox)(f, "txtEmployeePAN").Text = "AAAPA1234A"
                    Ctl(Of TextBox)(f, "txtEmployeeAddress").Text = employee
+                   Ctl(Of TextBox)(f, "txtSalaryA").Text = "840000"
                    Ctl(Of Button)(f, "btnSave").PerformClick()
                    certNo = Ctl(Of TextBox)(f, "txtCertificateNo").Text
                    f.Close()
@@ -76,7 +81,9 @@ Public Class Form130Tests
                    f = open(True)
                    Assert.Equal(employer, Ctl(Of TextBox)(f, "txtEmployerAddress").Text)
                    Assert.Equal(employee, Ctl(Of TextBox)(f, "txtEmployeeAddress").Text)
+                   Assert.Equal("840000", Ctl(Of TextBox)(f, "txtSalaryA").Text)
                End Sub)
+        Assert.False(Ui.Messages.Any(Function(m) m.StartsWith("Error")), String.Join(" | ", Ui.Messages))
         Assert.Equal(employer, CStr(Sql("Select DeductorAddress1 From TDS_TRACES_Certificate_FileHeader_16 Where AssesseeNo=" & no & " And FormType='16New-Manual'")))
         Assert.Equal("12 MG ROAD|PUNE", CStr(Sql("Select Concat(Address1, '|', Address2) From TDS_TRACES_Certificate_Info_16 Where AssesseeNo=" & no & " And CertificateNo='" & certNo & "'")))
         Deductor.CloseChildren()
