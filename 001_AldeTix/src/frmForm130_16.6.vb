@@ -171,6 +171,7 @@ Partial Public Class frmForm130_16
         Else
             myReader = GetReaderMysql(strSQL)
             If myReader.Read Then
+                cboNewTaxRegime.Text = myReader("OptedNewRegime").ToString
                 txtCertificateNo.Text = IIf(IsDBNull(myReader("CertificateNo")) = True, "", myReader("CertificateNo"))
                 txtEmployeePAN.Text = IIf(IsDBNull(myReader("EmployeePAN")) = True, "", myReader("EmployeePAN"))
                 txtSalaryA.Text = Val(IIf(IsDBNull(myReader("SalaryA")) = True, 0, myReader("SalaryA")))

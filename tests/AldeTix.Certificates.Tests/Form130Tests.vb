@@ -48,7 +48,8 @@ Public Class Form130Tests
     ' A manual certificate's employer and employee addresses, saved, picked again in the saved list,
     ' saved again and picked again, stay as typed, in the screen and in the tables (issue 45 item 6).
     ' On a fresh database, where the form first creates the Part B table, the salary typed in
-    ' Part B is saved with no error and comes back too (issue 49 item 3).
+    ' Part B is saved with no error and comes back too (issue 49 item 3), as does the regime answer
+    ' N, which a second Save keeps in Part B (issue 52 item 1).
     <Fact>
     Public Sub ManualCertificate_AddressesAndSalaryUnchangedByReopenAndSave()
         Dim no = Steps.Selected()
@@ -72,6 +73,7 @@ Public Class Form130Tests
                    Ctl(Of TextBox)(f, "txtEmployeePAN").Text = "AAAPA1234A"
                    Ctl(Of TextBox)(f, "txtEmployeeAddress").Text = employee
                    Ctl(Of TextBox)(f, "txtSalaryA").Text = "840000"
+                   Ctl(Of ComboBox)(f, "cboNewTaxRegime").SelectedItem = "N"
                    Ctl(Of Button)(f, "btnSave").PerformClick()
                    certNo = Ctl(Of TextBox)(f, "txtCertificateNo").Text
                    f.Close()
@@ -82,10 +84,12 @@ Public Class Form130Tests
                    Assert.Equal(employer, Ctl(Of TextBox)(f, "txtEmployerAddress").Text)
                    Assert.Equal(employee, Ctl(Of TextBox)(f, "txtEmployeeAddress").Text)
                    Assert.Equal("840000", Ctl(Of TextBox)(f, "txtSalaryA").Text)
+                   Assert.Equal("N", Ctl(Of ComboBox)(f, "cboNewTaxRegime").Text)
                End Sub)
         Assert.False(Ui.Messages.Any(Function(m) m.StartsWith("Error")), String.Join(" | ", Ui.Messages))
         Assert.Equal(employer, CStr(Sql("Select DeductorAddress1 From TDS_TRACES_Certificate_FileHeader_16 Where AssesseeNo=" & no & " And FormType='16New-Manual'")))
         Assert.Equal("12 MG ROAD|PUNE", CStr(Sql("Select Concat(Address1, '|', Address2) From TDS_TRACES_Certificate_Info_16 Where AssesseeNo=" & no & " And CertificateNo='" & certNo & "'")))
+        Assert.Equal("N", CStr(Sql("Select OptedNewRegime From TDS_TRACES_Form_16New_PartB Where AssesseeNo=" & no & " And CertificateNo='" & certNo & "'")))
         Deductor.CloseChildren()
     End Sub
 
