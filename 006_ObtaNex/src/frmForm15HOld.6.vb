@@ -274,7 +274,10 @@ err_Renamed:
         If cbo15HSaved.Text = "" Then Exit Sub
         ' The form is cleared first, so the picked declaration shows only its own ticks; the ID
         ' is set after, since ResetForm makes it -1.
+        ' The Assessment Year is not saved with the declaration: it stays as it was.
+        Dim strAssessmentYear As String = txt15HAssessementYear.Text
         ResetForm()
+        txt15HAssessementYear.Text = strAssessmentYear
         lblID.Text = cbo15HSaved.Items(cbo15HSaved.SelectedIndex)(0).ToString
         LoadForm15H()
         LoadForm15HShares()

@@ -75,17 +75,21 @@ Public Class Form15GHTests
         f = OpenByMenu("Form15HOldToolStripMenuItem_Click", "frmForm15HOld")
         Dim seen = Ui.Run(Function()
                               Dim saved = Field(Of ComboBox)(f, "cbo15HSaved")
+                              Dim opened = Field(Of Control)(f, "txt15HAssessementYear").Text
                               saved.SelectedIndex = saved.FindStringExact("SECOND DECLARANT - ABCPV" & stamp & "V")
                               saved.SelectedIndex = saved.FindStringExact("FIRST DECLARANT - ABCPU" & stamp & "U")
                               Dim ticks = String.Join(",", {"Check1", "Check2", "Check3"}.Where(Function(c) Field(Of CheckBox)(f, c).Checked))
                               Dim phone = Field(Of Control)(f, "txt15HTelephone2").Text
+                              Dim year = Field(Of Control)(f, "txt15HAssessementYear").Text
                               SetText(f, "txt15HPlace", "MUMBAI")
                               Click(f, "btnSave_Click")
                               Click(f, "btnSave_Click")
-                              Return (ticks, phone)
+                              Return (ticks, phone, opened, year)
                           End Function)
         Assert.Equal("Check1,Check3", seen.Item1)
         Assert.Equal("24681357", seen.Item2)
+        Assert.NotEmpty(seen.Item3)
+        Assert.Equal(seen.Item3, seen.Item4)
         Assert.Equal("PUNE", CStr(Sql("Select Place1 from TDS_Form15H where AssesseeNo=" & no & " and PAN='ABCPV" & stamp & "V'")))
         Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error"))
         CloseForm("frmForm15HOld")
