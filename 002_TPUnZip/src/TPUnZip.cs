@@ -139,7 +139,7 @@ namespace TPUnZip
                     break; ;   
             }      
 
-            outputFolder = outputFolder.Substring(0, outputFolder.Length - tempoutputfolder.Length-1);
+            outputFolder = (i == 0) ? "." : outputFolder.Substring(0, outputFolder.Length - tempoutputfolder.Length-1);
 
             ZipInputStream s = new ZipInputStream(File.OpenRead(zipPathAndFile));
             if (password != null && password != string.Empty)
@@ -165,6 +165,8 @@ namespace TPUnZip
                     {
                         string fullPath = directoryName + "\\" + theEntry.Name;
                         fullPath = fullPath.Replace("\\ ", "\\");
+                        if (Path.IsPathRooted(theEntry.Name) || !Path.GetFullPath(fullPath).StartsWith(Path.GetFullPath(directoryName + "\\"), StringComparison.OrdinalIgnoreCase))
+                            continue;
                         string fullDirPath = Path.GetDirectoryName(fullPath);
                         if (!Directory.Exists(fullDirPath)) Directory.CreateDirectory(fullDirPath);
                         FileStream streamWriter = File.Create(fullPath);
