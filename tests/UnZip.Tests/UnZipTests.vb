@@ -44,6 +44,18 @@ Public Class UnZipTests
         Assert.Equal("content of AAAPA1234A_Q1.txt", File.ReadAllText(IO.Path.Combine(folder, "AAAPA1234A_Q1.txt")))
     End Sub
 
+    ' A zip named with no folder, run from the folder that holds it, is extracted there.
+    <Fact>
+    Public Sub ExtractsAZipGivenByItsBareNameInTheWorkingFolder()
+        Dim folder = Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "unzip" & Guid.NewGuid().ToString("N"))).FullName
+        MakeZip(folder, "AAAPA1234A_2025.zip", "AAAPA1234A01011990", "AAAPA1234A_Q1.txt")
+
+        Dim p = Process.Start(New ProcessStartInfo("mono", $"""{Exe}"" ""AAAPA1234A01011990"" ""AAAPA1234A_2025.zip""") With {.UseShellExecute = False, .WorkingDirectory = folder})
+        Assert.True(p.WaitForExit(60000))
+
+        Assert.Equal("content of AAAPA1234A_Q1.txt", File.ReadAllText(IO.Path.Combine(folder, "AAAPA1234A_Q1.txt")))
+    End Sub
+
     <Fact>
     Public Sub AMissingZipGetsFileNotFound()
         Dim unzip = Activator.CreateInstance(UnZipType, True)
