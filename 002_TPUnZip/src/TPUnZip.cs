@@ -136,7 +136,7 @@ namespace TPUnZip
                     i++;
                 }
                 else
-                    break; ;   
+                    break;   
             }      
 
             outputFolder = (i == 0) ? "." : outputFolder.Substring(0, outputFolder.Length - tempoutputfolder.Length-1);
