@@ -76,7 +76,7 @@ namespace TPUnZip
 
                 GZipInputStream z = new GZipInputStream(a);
                 FileStream b = new FileStream(DstFile, FileMode.Create);
-                bool dummy = false;
+                bool notGZip = false;
                 int j = 0;
                 byte[] block = new byte[BufferSize];
                 while (true)
@@ -89,7 +89,7 @@ namespace TPUnZip
                     catch (Exception)
                     {
                         strZipOrGZip = "." + strExtension;
-                        dummy = true;
+                        notGZip = true;
                         break;
                     }
                     if (j <= 0)
@@ -103,7 +103,7 @@ namespace TPUnZip
                 b.Close();
                 a.Close();
 
-                if (dummy == true)
+                if (notGZip == true)
                 {
                     File.Delete(DstFile);
                 }
