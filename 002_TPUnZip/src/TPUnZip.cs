@@ -46,7 +46,7 @@ namespace TPUnZip
                             x.UnGZip(strInFile, strOutFile + "New." + x.strExtension, 1000, strPassword);
                             if (x.blnFileNotFound == false)
                             {
-                                x.AddPassword(strVerificationKey, (strOutFile + x.strZipOrGZip), strOutFile, strPassword);
+                                x.UnZipWithPassword(strVerificationKey, (strOutFile + x.strZipOrGZip), strOutFile, strPassword);
                             }
                         }
                     }
@@ -61,7 +61,7 @@ namespace TPUnZip
             }
         }
 
-        private void AddPassword(string strVerficationKey, string strSourceFile, string strOutFile, string strPassword)
+        private void UnZipWithPassword(string strVerficationKey, string strSourceFile, string strOutFile, string strPassword)
         {
 
             
