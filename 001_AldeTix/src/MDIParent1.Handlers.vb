@@ -1,4 +1,4 @@
-' Menu items whose Click no code handled (issue 9): each opens what its name says, as the
+' Menu items whose Click no code handled: each opens what its name says, as the
 ' neighbouring items of its menu do.
 Partial Public Class MDIParent1
 
