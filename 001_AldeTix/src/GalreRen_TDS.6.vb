@@ -124,9 +124,9 @@ ErrHand:
         If registryValue Is Nothing OrElse CInt(registryValue) <> intBrowserVer Then
             ' Registry.SetValue needs the hive name in the path, hence the HKEY_CURRENT_USER
             ' prefix. Passing an Integer stores the value as a DWORD.
-            Microsoft.Win32.Registry.SetValue(fullKeyPath & strSubKeyPath, strAppName & ".exe", CInt(intBrowserVer))
+            Microsoft.Win32.Registry.SetValue(fullKeyPath & strSubKeyPath, strAppName & ".exe", intBrowserVer)
             ' The .vshost.exe entry covers running under the Visual Studio hosting process.
-            Microsoft.Win32.Registry.SetValue(fullKeyPath & strSubKeyPath, strAppName & ".vshost.exe", CInt(intBrowserVer))
+            Microsoft.Win32.Registry.SetValue(fullKeyPath & strSubKeyPath, strAppName & ".vshost.exe", intBrowserVer)
         End If
         Exit Sub
 ' Every failure in this method is ignored silently.

@@ -112,7 +112,7 @@ Partial Public Class frm138_SalaryTDSComputation
 
                     End If
 
-                    If CStr(strID) <> "" Then
+                    If strID <> "" Then
                         ' The IDs are placed straight into the IN list, so the update runs only
                         ' when the joined text holds digits, commas and spaces alone; one ID cell
                         ' with any other character skips the update for every selected row.
@@ -226,7 +226,7 @@ Partial Public Class frm138_SalaryTDSComputation
             End If
 
 
-            If CStr(strID) <> "" Then
+            If strID <> "" Then
                 If strID <> "" AndAlso Regex.IsMatch(strID, "^[0-9, ]+$") Then
                     Dim tblMain As String
                     Dim TblMaster As String

@@ -236,7 +236,7 @@ L1:
                 row("EmpRefNo") = strData(5)
                 Dim strSectionActual As String
                 strSectionActual = strData(6).Substring(0, 4).ToString.Trim(CType("""", Char))
-                row("TDSSection") = CType(strSectionActual, String)
+                row("TDSSection") = strSectionActual
                 ' A date that IsDate rejects leaves the column unset instead of storing the text.
                 If IsDate(strData(7)) Then row("PaymentDate") = strData(7)
                 If IsDate(strData(8)) Then row("DeductionDate") = strData(8)

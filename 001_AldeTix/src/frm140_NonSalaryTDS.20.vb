@@ -220,7 +220,7 @@ ErrExit:
 
     Private Sub DeleteChallanToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteChallanToolStripMenuItem.Click
         ' Index 0 of the quarter list counts as no quarter selected.
-        If CStr(cboQuarter.Text) = "" Or cboQuarter.SelectedIndex = 0 Then
+        If cboQuarter.Text = "" Or cboQuarter.SelectedIndex = 0 Then
             MsgBox("Please select the Quarter before deleting any challan because one challan can be used in more than one quarter ", MsgBoxStyle.Information)
             cboQuarter.Focus()
             Exit Sub

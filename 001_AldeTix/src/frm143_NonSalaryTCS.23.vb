@@ -309,7 +309,7 @@ L0:
         Dim mvarFilterSelection As FarPoint.Win.Spread.HideRowFilter = CType(sprTransDetails_Sheet1.RowFilter, FarPoint.Win.Spread.HideRowFilter)
         ' Row indexes left visible by the grid filter. Nothing means no filter is applied, and
         ' every non-empty row is checked.
-        Dim icheckedRecords() As Integer = (CType(mvarFilterSelection, FarPoint.Win.Spread.HideRowFilter)).GetIntersectedFilteredInRows()
+        Dim icheckedRecords() As Integer = mvarFilterSelection.GetIntersectedFilteredInRows()
         If MsgBox("Do you want to Update PAN Verification Flag for all records in selected criterion for which PAN Verification Flag is N.", vbQuestion + vbYesNo) = vbYes Then
             Dim strTransID As String = ""
             Dim iRow As Integer

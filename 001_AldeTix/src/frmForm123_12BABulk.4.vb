@@ -133,14 +133,14 @@ Partial Public Class frmForm123_12BABulk
                         drNew = tblNew.NewRow
                         ' Val returns 0 for empty or non-numeric text, so an unreadable assessee
                         ' number is stored as 0, not rejected.
-                        drNew("AssesseeNo") = CDbl(Val(lblAssesseeNo.Text))
+                        drNew("AssesseeNo") = Val(lblAssesseeNo.Text)
                         drNew("FY") = txtFY.Text
                         drNew("PAN") = dr1("PAN").ToString.Trim
                         drNew("EmployeeName") = dr1("EmployeeName").ToString
                         ' IncomeSalary comes from SalaryA, not CurrEmplrTaxableIncome.
                         ' CurrEmplrTaxableIncome is selected but not stored.
-                        drNew("IncomeSalary") = CDbl(Val(dr1("SalaryA").ToString))
-                        drNew("TDSSalary") = CDbl(Val(dr1("CurrEmplrTDS").ToString))
+                        drNew("IncomeSalary") = Val(dr1("SalaryA").ToString)
+                        drNew("TDSSalary") = Val(dr1("CurrEmplrTDS").ToString)
                         drNew("EmployeeDesignation") = dr1("Designation").ToString
                         drNew("SrNo") = intSrNoNew
                         tblNew.Rows.Add(drNew)
@@ -161,7 +161,7 @@ Partial Public Class frmForm123_12BABulk
                         cmd.Parameters.AddWithValue("@FY", txtFY.Text)
                         dr = cmd.ExecuteReader
                         If dr.Read = True Then
-                            intDetailsLinkId = CDbl(Val(dr("LinkId").ToString))
+                            intDetailsLinkId = Val(dr("LinkId").ToString)
                         Else
                             ' If the lookup finds no master row, the detail lines are still
                             ' written, with LinkID 0.
@@ -180,7 +180,7 @@ Partial Public Class frmForm123_12BABulk
                         ' even when all their amounts are zero.
                         For intCtr1 = 1 To 21
                             drNewDetails = tblNewDetails.NewRow
-                            drNewDetails("AssesseeNo") = CDbl(Val(lblAssesseeNo.Text))
+                            drNewDetails("AssesseeNo") = Val(lblAssesseeNo.Text)
                             drNewDetails("FY") = txtFY.Text
                             drNewDetails("PAN") = dr1("PAN").ToString.Trim
                             drNewDetails("SrNo") = intCtr1
@@ -380,12 +380,12 @@ Partial Public Class frmForm123_12BABulk
                     For Each drMySql1 As DataRow In tblMySql.Rows
 
                         drMySqlNew = tblMySqlNew.NewRow
-                        drMySqlNew("AssesseeNo") = CDbl(Val(lblAssesseeNo.Text))
+                        drMySqlNew("AssesseeNo") = Val(lblAssesseeNo.Text)
                         drMySqlNew("FY") = txtFY.Text
                         drMySqlNew("PAN") = drMySql1("PAN").ToString.Trim
                         drMySqlNew("EmployeeName") = drMySql1("EmployeeName").ToString
-                        drMySqlNew("IncomeSalary") = CDbl(Val(drMySql1("SalaryA").ToString))
-                        drMySqlNew("TDSSalary") = CDbl(Val(drMySql1("CurrEmplrTDS").ToString))
+                        drMySqlNew("IncomeSalary") = Val(drMySql1("SalaryA").ToString)
+                        drMySqlNew("TDSSalary") = Val(drMySql1("CurrEmplrTDS").ToString)
                         drMySqlNew("EmployeeDesignation") = drMySql1("Designation").ToString
                         drMySqlNew("SrNo") = intMySqlSrNoNew
                         tblMySqlNew.Rows.Add(drMySqlNew)
@@ -405,7 +405,7 @@ Partial Public Class frmForm123_12BABulk
                         cmdMySql.Parameters.AddWithValue("@FY", txtFY.Text)
                         drMySql = cmdMySql.ExecuteReader
                         If drMySql.Read = True Then
-                            intMySqlDetailsLinkId = CDbl(Val(drMySql("LinkId").ToString))
+                            intMySqlDetailsLinkId = Val(drMySql("LinkId").ToString)
                         Else
                             ' With no matching master row, the detail lines are written with
                             ' LinkID 0.
@@ -422,7 +422,7 @@ Partial Public Class frmForm123_12BABulk
                         intCtr = 7
                         For intCtr1 = 1 To 21
                             drMySqlNewDetails = tblMySqlNewDetails.NewRow
-                            drMySqlNewDetails("AssesseeNo") = CDbl(Val(lblAssesseeNo.Text))
+                            drMySqlNewDetails("AssesseeNo") = Val(lblAssesseeNo.Text)
                             drMySqlNewDetails("FY") = txtFY.Text
                             drMySqlNewDetails("PAN") = drMySql1("PAN").ToString.Trim
                             drMySqlNewDetails("SrNo") = intCtr1
