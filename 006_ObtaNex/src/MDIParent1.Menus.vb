@@ -1,4 +1,4 @@
-' Menu items whose Click no code handled (issue 13), written from the models in the code: the Form
+' Menu items whose Click no code handled, written from the models in the code: the Form
 ' 27Q handler (MDIParent1.3.vb) for 27EQ and 24G, the challan 285-287/26QC and TAN 49B handlers
 ' for challan 282/26QD and PAN 49A/49AA, 001's MDIParent1 for the others; each opens the form its
 ' caption names (permissions and read-only buttons as the models have them).

@@ -1,4 +1,4 @@
-' btnPreview had no handler (issue 13): written like the other forms' previews. The report
+' btnPreview had no handler: written like the other forms' previews. The report
 ' (Reports\Form15CC.rpt) gets the form's fields as text fields named after the controls, and the
 ' challan grid as its schedule; frmPreview shows it.
 Partial Public Class frmForm15CC

@@ -170,7 +170,7 @@ Partial Public Class frmForm26QC
         Call Payment26QCchrome()
     End Sub
 
-    ' btnEPayment had no handler (issue 13): the licence check of the subsequent-payment button, then
+    ' btnEPayment had no handler: the licence check of the subsequent-payment button, then
     ' the browser automation the Chrome picture starts.
     Private Sub btnEPayment_Click(sender As Object, e As EventArgs) Handles btnEPayment.Click
         If LicenseType = License_Type.DEMO_EXPIRED Then

@@ -424,7 +424,7 @@ L1:
     End Sub
 
 
-    ' The e-payment buttons had no handlers (issue 13): the licence check of 26QC's payment buttons,
+    ' The e-payment buttons had no handlers: the licence check of 26QC's payment buttons,
     ' then the browser automation the Chrome picture starts (the portal asks first or subsequent).
     Private Sub btnEPayment_Click(sender As Object, e As EventArgs) Handles btnEPayment.Click, btnEPaymentSubSequent.Click
         If LicenseType = License_Type.DEMO_EXPIRED Then
