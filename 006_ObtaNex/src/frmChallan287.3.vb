@@ -96,7 +96,6 @@ Partial Public Class frmChallan287
             ' Val returns a Double, and storing it in a Long rounds it, with halves going to the
             ' even number. So 1234.5 becomes 1234 and 1235.5 becomes 1236.
             lngValue = Val(txtTotal.Text)
-            lngValue = CLng(lngValue)
             ' Each group's count is taken in Indian place values: crores (10,000,000), lakhs
             ' (100,000), thousands, hundreds, tens, then units. Example: 123456789 gives crores
             ' 12, lakhs 34, thousands 56, hundreds 7, tens 8, units 9. Subtracting the Mod
