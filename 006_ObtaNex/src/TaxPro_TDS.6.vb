@@ -44,7 +44,7 @@ Partial Module GalreRen_TDS
         cmd = Nothing
 Exit1:
         Exit Sub
-ERR1: : MsgBox("Error at TaxProTDS: CheckSMSOptionTable " & vbNewLine & Err.Description, MsgBoxStyle.Information)
+ERR1: MsgBox("Error at TaxProTDS: CheckSMSOptionTable " & vbNewLine & Err.Description, MsgBoxStyle.Information)
         Resume Exit1
     End Sub
 
@@ -87,7 +87,7 @@ ERR1: : MsgBox("Error at TaxProTDS: CheckSMSOptionTable " & vbNewLine & Err.Desc
         End If
 Exit1:
         Exit Sub
-ERR1: : MsgBox("Error at TaxProTDS: CheckSMSMasterTable " & vbNewLine & Err.Description, MsgBoxStyle.Information)
+ERR1: MsgBox("Error at TaxProTDS: CheckSMSMasterTable " & vbNewLine & Err.Description, MsgBoxStyle.Information)
         Resume Exit1
     End Sub
 
