@@ -163,7 +163,6 @@ Partial Public Class frmChallan280
 				' rupee, with halves going to the even number. So 1234.5 becomes 1234 and 1235.5
 				' becomes 1236.
 				curValue = Val(txtTotal.Text)
-				curValue = CLng(curValue)
 
 				Dim Num1 As Long
 				Dim Num2 As Long
