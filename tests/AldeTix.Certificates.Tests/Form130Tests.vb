@@ -46,10 +46,10 @@ Public Class Form130Tests
     End Sub
 
     ' A manual certificate's employer and employee addresses, saved, picked again in the saved list,
-    ' saved again and picked again, stay as typed, in the screen and in the tables (issue 45 item 6).
+    ' saved again and picked again, stay as typed, in the screen and in the tables.
     ' On a fresh database, where the form first creates the Part B table, the salary typed in
-    ' Part B is saved with no error and comes back too (issue 49 item 3), as does the regime answer
-    ' N, which a second Save keeps in Part B (issue 52 item 1).
+    ' Part B is saved with no error and comes back too, as does the regime answer
+    ' N, which a second Save keeps in Part B.
     <Fact>
     Public Sub ManualCertificate_AddressesAndSalaryUnchangedByReopenAndSave()
         Dim no = Steps.Selected()

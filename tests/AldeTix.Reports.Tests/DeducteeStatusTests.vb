@@ -1,5 +1,5 @@
 ' The 194Q/206AB/206AAc deductee status list, opened by the client list's link and filled from
-' the return, after a Form 140 quarter saved through the return form (issue 24).
+' the return, after a Form 140 quarter saved through the return form.
 Imports FarPoint.Win.Spread
 
 Public Class DeducteeStatusTests

@@ -70,7 +70,7 @@ Public Class ChallanTests
     End Sub
 End Class
 
-' Issue 13's e-payment buttons of 26QC and 26QD run their handlers: in the expired demo the
+' The e-payment buttons of 26QC and 26QD run their handlers: in the expired demo the
 ' licence check stops them before the browser automation.
 Public Class EPaymentTests
     <Theory>

@@ -52,7 +52,7 @@ Public Class Form15CBTests
         CloseForm("frmForm15CBNew")
     End Sub
 
-    ' Issue 46: the accountant master shows over the page and hides after its save and on Close; the
+    ' The accountant master shows over the page and hides after its save and on Close; the
     ' accountant saved there comes back with its ID and a second save adds no copy. A save at the
     ' foot of the scrolled page leaves the page laid out where it was.
     <Fact>

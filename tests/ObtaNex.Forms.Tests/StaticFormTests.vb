@@ -27,7 +27,7 @@ Public Class StaticFormTests
         Next
     End Sub
 
-    ' Issue 41 item 5: on a freshly opened Form 27C a declaration saved twice stays one row.
+    ' On a freshly opened Form 27C a declaration saved twice stays one row.
     <Fact>
     Public Sub Form27C_SavedTwice_IsOneRow()
         Dim buyer = "BUYER " & DateTime.Now.Ticks

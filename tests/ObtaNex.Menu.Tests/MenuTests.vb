@@ -1,4 +1,4 @@
-' Issue 13: the main window's menu items that no code handled, each clicked as the user does with an
+' The main window's menu items that no code handled, each clicked as the user does with an
 ' assessee chosen in the client list, open the form their caption names.
 Public Class MenuTests
     Private Shared assessee As String

@@ -1,5 +1,5 @@
 ' The 194Q/206AB/206AAc deductee status list (001's form, linked into 006), opened by the client
-' list's link and filled from a 26Q quarter saved through 006's own form (issue 24).
+' list's link and filled from a 26Q quarter saved through 006's own form.
 Public Class DeducteeStatusTests
     <Fact>
     Public Sub FillFromReturnTakesThePANOfThe26QQuarterSaved()

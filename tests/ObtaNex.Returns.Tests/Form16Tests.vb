@@ -4,8 +4,8 @@
 ' through the report stand-in.
 Public Class Form16Tests
     ' A manual certificate's employee address, saved, reopened from the saved list and saved again
-    ' untouched, stays as typed, one line to a column (issue 41 item 6); the employer address stays
-    ' as typed in DeductorAddress1, with no comma added (issue 45 item 6).
+    ' untouched, stays as typed, one line to a column; the employer address stays
+    ' as typed in DeductorAddress1, with no comma added.
     <Fact>
     Public Sub Form16_EmployeeAddressUnchangedByReopenAndSave()
         Dim no = NewAssessee()
