@@ -22,8 +22,7 @@ Namespace FarPoint.Win.Spread
             depth += 1
             Try
                 Dim p As New Parser(sheet, formula, row, column)
-                Dim v = p.Expression()
-                Return v
+                Return p.Expression()
             Catch
                 Return Nothing
             Finally
