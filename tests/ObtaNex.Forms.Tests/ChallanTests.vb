@@ -1,4 +1,4 @@
-' Job 5: challans from the main window's menu: a new challan saved for the selected assessee,
+' Challans from the main window's menu: a new challan saved for the selected assessee,
 ' printed through the report stand-in, and deleted again (282, 285, 286 and 287 share this path);
 ' the challan-cum-statements 26QC and 26QD (no list, one statement a month) are saved and printed.
 Public Class ChallanTests

@@ -1,4 +1,4 @@
-' Job 1 (consolidated statements): the quarterly 15G and 15H statements from the Other TDS Form
+' Consolidated statements: the quarterly 15G and 15H statements from the Other TDS Form
 ' menu: declarants imported from a tab-delimited file (the template's layout: a "Record Type"
 ' heading, a second heading line, then one declarant a line) and the statement written out.
 Public Class ConsolidatedTests

@@ -1,4 +1,4 @@
-' Job 3 (Form 13): the application for a lower-deduction certificate from the Other TDS Form
+' Form 13: the application for a lower-deduction certificate from the Other TDS Form
 ' menu: filled on the shown form, saved, previewed through the report stand-in, and its annexures
 ' (I for the chosen income, I-A, II for the buyer) printed from their grids through the sheet-print
 ' dialogs.

@@ -1,4 +1,4 @@
-' Job 2 (15CA): the remitter's declaration from the Other TDS Form menu: the part chosen (A to D,
+' Form 15CA: the remitter's declaration from the Other TDS Form menu: the part chosen (A to D,
 ' by the remittance's amount and taxability) brings up that part's rule.
 Public Class Form15CATests
     <Fact>

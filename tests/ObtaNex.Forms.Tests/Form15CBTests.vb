@@ -1,4 +1,4 @@
-' Job 2 (15CB): the accountant's certificate from the Other TDS Form menu: filled, validated, saved,
+' Form 15CB: the accountant's certificate from the Other TDS Form menu: filled, validated, saved,
 ' listed among the saved certificates, written as XML and read back from that XML.
 Public Class Form15CBTests
     <Fact>

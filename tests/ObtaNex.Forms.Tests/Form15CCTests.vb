@@ -1,4 +1,4 @@
-' Job 2 (15CC): the authorised dealer's quarterly statement from the Other TDS Form menu: filled
+' Form 15CC: the authorised dealer's quarterly statement from the Other TDS Form menu: filled
 ' from the assessee, validated, saved, written as XML and read back from that XML.
 Public Class Form15CCTests
     <Fact>

@@ -1,4 +1,4 @@
-' Job 1: Forms 15G and 15H, new and old, from the main window's menu: filled for the selected
+' Forms 15G and 15H, new and old, from the main window's menu: filled for the selected
 ' assessee, saved to their tables, and previewed through the report stand-in. A second declarant
 ' keeps its own income; the old form's saved list shows the declaration just saved.
 Public Class Form15GHTests

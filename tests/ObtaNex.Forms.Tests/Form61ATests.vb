@@ -1,4 +1,4 @@
-' Job 6 (61A): the AIR return (up to FY 2015-16) from the SFT menu, as far as this machine allows:
+' Form 61A: the AIR return (up to FY 2015-16) from the SFT menu, as far as this machine allows:
 ' its transactions are imported from a tab-delimited file, saved and validated; generating the AIR
 ' file stops at the licence check, which the unlicensed demo does not pass: no file is written.
 Public Class Form61ATests

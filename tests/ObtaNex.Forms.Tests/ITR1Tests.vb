@@ -1,4 +1,4 @@
-' Job 6 (ITR-1): the return from its menu item (AY 2016-17) for an individual assessee: filled and
+' ITR-1: the return from its menu item (AY 2016-17) for an individual assessee: filled and
 ' previewed as a PDF written on the blank form, every page it writes merged, the employer category
 ' chosen ticked; from the AY 2015-16 item, the refund tick is printed for the one bank account whose
 ' Refund box is ticked.
@@ -41,7 +41,7 @@ Public Class ITR1Tests
     End Sub
 End Class
 
-' Job 6 (ITR-1): a state typed, an employer category chosen, a bank account (IFSC code, bank and
+' ITR-1: a state typed, an employer category chosen, a bank account (IFSC code, bank and
 ' account number with its leading zeros in their columns), the salary TDS schedule (each employer's
 ' TAN in its column), two taxes-paid rows (BSR code and challan number with their leading zeros) and
 ' two TCS rows are kept by Save and come back when the return is opened again.

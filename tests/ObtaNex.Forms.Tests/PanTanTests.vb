@@ -1,4 +1,4 @@
-' Job 4: the PAN applications (49A, 49AA), the PAN correction request and the TAN application
+' The PAN applications (49A, 49AA), the PAN correction request and the TAN application
 ' (49B) from the Forms menu: filled for the selected assessee, saved to their tables and printed
 ' through the report stand-in (49A and the correction in their report layout, the "old form"
 ' choice; their other layout fills NSDL's PDF).
@@ -228,7 +228,7 @@ Public Class PanRuleTests
     End Sub
 End Class
 
-' Job 4: 49A in NSDL's layout and the PAN correction in the new format are written on their blank
+' 49A in NSDL's layout and the PAN correction in the new format are written on their blank
 ' PDF forms, which ship beside the exe.
 Public Class PanPdfTests
     <Theory>

@@ -1,4 +1,4 @@
-' Job 3: the static income-tax forms (10A ... 64B, AIN, 27C, 28A) share one path: opened from the
+' The static income-tax forms (10A ... 64B, AIN, 27C, 28A) share one path: opened from the
 ' Forms / Other TDS Form menus, saved where they keep data, and previewed through the report
 ' stand-in. One test goes through that path for forms its openers reach in their different ways
 ' (default instance, new instance, With block).
@@ -57,7 +57,7 @@ Public Class StaticFormTests
     End Sub
 End Class
 
-' Job 3: Form 61, the half-yearly statement of the Form 60 declarations received, from the Forms
+' Form 61, the half-yearly statement of the Form 60 declarations received, from the Forms
 ' menu: saved for its half-year, shown again when reopened and previewed through its report.
 Public Class Form61Tests
     <Fact>
