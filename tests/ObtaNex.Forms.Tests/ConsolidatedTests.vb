@@ -9,8 +9,8 @@ Public Class ConsolidatedTests
         Dim no = TheAssessee()
         Dim f = OpenByMenu(menu, form)
         Dim pan = "ABCPG" & (DateTime.Now.Ticks Mod 10000).ToString("0000") & "H"
-        Dim txt = Path.Combine(Path.GetTempPath(), "h7-" & form & ".txt")
-        Dim csv = Path.Combine(Path.GetTempPath(), "h7-" & form & "-" & DateTime.Now.Ticks & ".csv")
+        Dim txt = Path.Combine(Path.GetTempPath(), "test-" & form & ".txt")
+        Dim csv = Path.Combine(Path.GetTempPath(), "test-" & form & "-" & DateTime.Now.Ticks & ".csv")
         File.WriteAllLines(txt, {"Record Type" & vbTab & "Sr. No." & vbTab & "Name" & vbTab & "PAN", "(1)" & vbTab & "(2)" & vbTab & "(3)" & vbTab & "(4)",
                                  "DD" & vbTab & "1" & vbTab & "Declarant One" & vbTab & pan})
         Ui.Run(Sub()

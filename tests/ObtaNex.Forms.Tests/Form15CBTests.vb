@@ -6,7 +6,7 @@ Public Class Form15CBTests
         Dim no = TheAssessee()
         Dim f = OpenByMenu("Form15CBNewToolStripMenuItem10_Click", "frmForm15CBNew")
         Dim remitter = "REMITTER " & (DateTime.Now.Ticks Mod 100000).ToString()
-        Dim xml = Path.Combine(Path.GetTempPath(), "h7-15CB-" & DateTime.Now.Ticks & ".xml")
+        Dim xml = Path.Combine(Path.GetTempPath(), "test-15CB-" & DateTime.Now.Ticks & ".xml")
         Ui.Run(Sub()
                    Press(f, "btnNew")
                    SetText(f, "txtRemitterName", remitter)

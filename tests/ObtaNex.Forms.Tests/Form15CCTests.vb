@@ -5,7 +5,7 @@ Public Class Form15CCTests
     Public Sub Statement_IsSavedWrittenAsXmlAndImported()
         Dim no = TheAssessee()
         Dim f = OpenByMenu("ToolStripMenuItem7_Click_2", "frmForm15CC")
-        Dim xml = Path.Combine(Path.GetTempPath(), "h7-15CC-" & DateTime.Now.Ticks & ".xml")
+        Dim xml = Path.Combine(Path.GetTempPath(), "test-15CC-" & DateTime.Now.Ticks & ".xml")
         Dim pan = Ui.Run(Function() Field(Of Control)(f, "txtPAN").Text)
         Assert.False(String.IsNullOrEmpty(pan), "PAN not filled from the assessee")
         Ui.Run(Sub()

@@ -6,7 +6,7 @@ Public Class Form61ATests
     Public Sub AirFile_IsRefusedInTheUnlicensedDemo()
         TheAssessee()
         Dim f = OpenByMenu("AIRReturnToolStripMenuItem_Click", "frmForm61A")
-        Dim air = Path.Combine(Path.GetTempPath(), "h7-61A-" & DateTime.Now.Ticks & ".txt")
+        Dim air = Path.Combine(Path.GetTempPath(), "test-61A-" & DateTime.Now.Ticks & ".txt")
         Dim handler = Ui.DialogHandler
         AnswerFileDialog(air)
         Ui.Run(Sub() Press(f, "btnGenerateEAIR"))
@@ -21,7 +21,7 @@ Public Class Form61ATests
     Public Sub ImportExcel_FillsTheTransactionsFromTheTabDelimitedFile()
         Dim no = TheAssessee()
         Dim f = OpenByMenu("AIRReturnToolStripMenuItem_Click", "frmForm61A")
-        Dim file = Path.Combine(Path.GetTempPath(), "h7-61A-" & DateTime.Now.Ticks & ".txt")
+        Dim file = Path.Combine(Path.GetTempPath(), "test-61A-" & DateTime.Now.Ticks & ".txt")
         Dim line = Function(name As String, amount As String) String.Join(vbTab, {"1", "", "", "15/05/2015", name, "AAAPT1234T", "", "", "1", "", "", "", "", "PUNE", "MAHARASHTRA", "PUNE", "411001", "C", amount, "001"}.Concat(Enumerable.Repeat("", 10)))
         IO.File.WriteAllLines(file, {"header", "header", "header", line("PARTY ONE", "1200000"), line("PARTY TWO", "1500000")})
         AnswerFileDialog(file)
