@@ -174,6 +174,7 @@ L1:
     Public Shared Function Getsqlvalue(ByVal sql As String, Optional ByVal t As SqlTransaction = Nothing) As String
         On Error GoTo L1
         Dim strvalue As String = ""
+        Dim rdrOpen As IDataReader = Nothing
         If blnIsMySql = False Then
             Dim cmd As New SqlCommand
 
@@ -187,6 +188,7 @@ L1:
             End If
 
             Dim rdr As SqlDataReader = cmd.ExecuteReader
+            rdrOpen = rdr
 
             If rdr.Read Then
                 strvalue = rdr(0).ToString
@@ -197,7 +199,7 @@ L1:
             cmd = Nothing
 
             rdr.Close()
-            cnTPTDS.Close()
+            If t Is Nothing Then cnTPTDS.Close()
         Else
             Dim cmd As New MySqlCommand
 
@@ -206,6 +208,7 @@ L1:
             End If
             cmd = New MySqlCommand(sql, cnTPTDSMySql)
             Dim rdr As MySqlDataReader = cmd.ExecuteReader
+            rdrOpen = rdr
 
             If rdr.Read Then
                 strvalue = rdr(0).ToString
@@ -225,6 +228,7 @@ L0:
 
         Exit Function
 L1:
+        If rdrOpen IsNot Nothing AndAlso Not rdrOpen.IsClosed Then rdrOpen.Close()
         MsgBox("Error at Connect Function " & vbCrLf & Err.Description, MsgBoxStyle.Information)
         Resume L0
     End Function
@@ -304,6 +308,7 @@ L1:
             ' intTotal is an Integer, so a fractional space width is rounded on every step.
             intTotal += dblSpaceW
         Loop Until dblSpaceW + intTotal >= dblHalfWidth
+        g.Dispose()
         f.Text = strSpaces & f.Text
 
     End Sub
@@ -374,9 +379,9 @@ L1:
         dicBankIFS.Add("AKJB", "Akola Janata Commercial Cooperative Bank")
         dicBankIFS.Add("ALLA", "Allahabad Bank")
         dicBankIFS.Add("AUCB", "Almora Urban Co-Operative Bank ltd")
-        ' This key has a leading space and lower-case letters, and "DICG " further down has a
-        ' trailing space, so "ANDB" or a trimmed "DICG" lookup will not reach these entries.
-        dicBankIFS.Add(" AndB", " Andhra Bank")
+        ' "DICG " further down has a trailing space, so a trimmed "DICG" lookup will not reach
+        ' that entry.
+        dicBankIFS.Add("ANDB", " Andhra Bank")
         dicBankIFS.Add("APGB", " Andhra Pragathi Grameena Bank")
         dicBankIFS.Add("ASBL", "Apna Sahakari Bank Ltd")
         dicBankIFS.Add("ANZB", "Australia and New Zealand Banking Group Ltd")
