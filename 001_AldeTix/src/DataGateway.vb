@@ -116,9 +116,9 @@ Public Class DataGateway
         Dim TransactionCommandBuilder As SqlCommandBuilder = New SqlCommandBuilder
         Dim ms As New DataSet
         SqlAdapterTransaction = New SqlDataAdapter("TableData", TaxPro_TDS.cnTPTDS)
-        If ms.HasChanges Then
+        If objDt.GetChanges() IsNot Nothing Then
             TransactionCommandBuilder = New SqlCommandBuilder(SqlAdapterTransaction)
-            SqlAdapterTransaction.Update(ms)
+            intAffRows = SqlAdapterTransaction.Update(objDt)
         End If
         Return intAffRows
     End Function
