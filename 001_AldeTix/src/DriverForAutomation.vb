@@ -132,15 +132,14 @@ Public Class DriverForAutomation
         Dim inputIndex As Integer = 1
         For Each element As IWebElement In elementList
             ' LoginID matches either the User ID field or the TAN field, whichever comes first.
-            ' The scan stops at the first match. Every input looked at before the match must carry
-            ' an aria-label, or the ToString call throws.
-            If ValueType = LoginInputType.LoginID And element.GetAttribute("aria-label").ToString.Contains("Enter Your User ID") Then
+            ' The scan stops at the first match. Inputs without an aria-label never match.
+            If ValueType = LoginInputType.LoginID And If(element.GetAttribute("aria-label"), "").Contains("Enter Your User ID") Then
                 element.SendKeys(strValue)
                 Exit For
-            ElseIf ValueType = LoginInputType.Password And element.GetAttribute("aria-label").ToString.Contains("Enter Your Password") Then
+            ElseIf ValueType = LoginInputType.Password And If(element.GetAttribute("aria-label"), "").Contains("Enter Your Password") Then
                 element.SendKeys(strValue)
                 Exit For
-            ElseIf ValueType = LoginInputType.LoginID And element.GetAttribute("aria-label").ToString.Contains("Enter TAN of Deductor") Then
+            ElseIf ValueType = LoginInputType.LoginID And If(element.GetAttribute("aria-label"), "").Contains("Enter TAN of Deductor") Then
                 element.SendKeys(strValue)
                 Exit For
             End If
@@ -398,7 +397,7 @@ Public Class DriverForAutomation
         wElement = driver.FindElement(By.Id(ElementName))
         ' True only when the element has non-empty visible text. An element that is present but
         ' empty counts as absent.
-        If wElement.Text <> "" Then
+        If wElement IsNot Nothing AndAlso wElement.Text <> "" Then
             Return True
         Else
             Return False
@@ -414,7 +413,7 @@ Public Class DriverForAutomation
         Dim wElement As IWebElement
         wElement = driver.FindElement(By.CssSelector(ElementName))
         ' Same rule as CheckForControlById: only a present element with visible text counts.
-        If wElement.Text <> "" Then
+        If wElement IsNot Nothing AndAlso wElement.Text <> "" Then
             Return True
         Else
             Return False
@@ -952,7 +951,7 @@ Public Class DriverForAutomation
     Public Function ClickOnWithLink(strLink As String) As Integer
         On Error Resume Next
         Dim wElement As IWebElement
-        wElement = driver.FindElementsByLinkText(strLink)
+        wElement = driver.FindElementByLinkText(strLink)
         wElement.Click()
         Return 0
     End Function
