@@ -55,8 +55,8 @@ Partial Module GalreRen_TDS
         fileName = fileDlg.FileName
         If Trim(fileName) <> "" Then
             strName = My.Computer.FileSystem.GetName(fileName)
-            ' Only the text before the first dot is kept, so "Q1.final.xls" becomes "Q1".
-            strName = Split(strName, ".")(0)
+            ' Only a trailing .xls extension is dropped, so "Q1.final.xls" becomes "Q1.final".
+            If Path.GetExtension(strName).ToLower() = ".xls" Then strName = Path.GetFileNameWithoutExtension(strName)
         End If
         ' Rename fails when the target exists, so an earlier file of that name is removed first.
         If File.Exists(My.Computer.FileSystem.GetParentPath(fileDlg.FileName) & "\" & strName & ".xls") Then
