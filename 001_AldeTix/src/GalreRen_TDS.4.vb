@@ -207,6 +207,7 @@ Partial Module GalreRen_TDS
                   "[PasswordSecurity] [tinyint] NULL," & _
                   "[PANVerification] [tinyint] NULL," & _
                   "[DoNotAutoUpdate] [tinyint] NULL," & _
+                  "[LoadAssesseeList] [tinyint] NULL," & _
                   "[DoNotConsiderInterestMonthInCaseOfLastDateOfMonth] [tinyint] NULL" & _
                   ") ON [PRIMARY]"
             cmd = New SqlCommand(strSQL, cnTPTDS)
@@ -263,6 +264,7 @@ Partial Module GalreRen_TDS
                   "PasswordSecurity tinyint NULL," & _
                   "PANVerification tinyint NULL," & _
                   "DoNotAutoUpdate tinyint NULL," & _
+                  "LoadAssesseeList tinyint NULL," & _
                   "DoNotConsiderInterestMonthInCaseOfLastDateOfMonth tinyint NULL" & _
                   ")"
             Connect.RunSqlResumeNext(strSQL)
