@@ -14,6 +14,7 @@ Partial Module GalreRen_TDS
         If strReason = "C" Or UCase(strPAN) = "PANINVALID" Or UCase(strPAN) = "PANNOTAVBL" Or UCase(strPAN) = "PANAPPLIED" Or UCase(strPAN) = "" Then
             If strForm = "143" Then
                 dblRate = 5
+                Exit Sub
             Else
                 dblRate = 20
 
@@ -118,8 +119,8 @@ ErrHandler:
         On Error GoTo ErrHandler
         ' An unparsable birth date leaves both ByRef flags as the caller passed them.
         If IsDate(strDOB) = False Then Exit Sub
-        dtAYBegin = CDate(CDate(strAYBegionDate).ToString("dd/MM/yyyy"))
-        dtDOB = CDate(CDate(strDOB).ToString("dd/MM/yyyy"))
+        dtAYBegin = CDate(strAYBegionDate).Date
+        dtDOB = CDate(strDOB).Date
 
         ' Senior means born on or before the AY start less 61 years. With an AY start of
         ' 01/04/2015, a birth date up to 01/04/1954 counts.
@@ -339,7 +340,7 @@ ErrHandler:
             If strReturnValidFrom = "" Or strReturnValidTo = "" Then
                 ' Only the first character of Reason is returned. GetTDSTCSRate treats reason C as
                 ' the exception case.
-                strReason = Left(dtShortDeduction.Rows(0)("Reason"), 1)
+                strReason = Left(dtShortDeduction.Rows(0)("Reason").ToString, 1)
                 strCertNo = dtShortDeduction.Rows(0)("CertNo").ToString.Trim
                 Exit Sub
             Else
