@@ -118,7 +118,7 @@ ErrHand:
         Dim fullKeyPath As String = "HKEY_CURRENT_USER\"
         Dim strSubKeyPath As String = "Software\Microsoft\Internet Explorer\Main\FeatureControl\FEATURE_BROWSER_EMULATION"
         Dim strAppName As String = Application.ProductName
-        Dim registryValue As String = CStr(Microsoft.Win32.Registry.CurrentUser.OpenSubKey(strSubKeyPath).GetValue(strAppName & ".exe"))
+        Dim registryValue As String = CStr(Microsoft.Win32.Registry.GetValue(fullKeyPath & strSubKeyPath, strAppName & ".exe", Nothing))
         ' OrElse keeps CInt from seeing Nothing. A non-numeric stored value makes CInt throw and
         ' go to ErrHand.
         If registryValue Is Nothing OrElse CInt(registryValue) <> intBrowserVer Then
@@ -189,12 +189,12 @@ ErrHand:
             End If
             dsBackUpPath.Dispose()
         End If
-        ' Choosing Yes only launches the backup tool. Execution then still falls through to the
-        ' backup below, using the path read from the XML.
+        ' Choosing Yes only launches the backup tool and leaves without taking a backup here.
         If ShowDialogMSG("Do you want to Change Backup Path") = Windows.Forms.DialogResult.Yes Then
             If File.Exists(Application.StartupPath & "\VelteLor.exe") Then
                 Shell(Application.StartupPath & "\VelteLor.exe BackUp", AppWinStyle.NormalFocus)
             End If
+            Exit Sub
         Else
             ' An invalid path exits before the connection is closed.
             If Not Directory.Exists(strPath) Then
