@@ -135,6 +135,7 @@ Partial Module GalreRen_TDS
 
         ' Create Excel file
         Dim excelEngine As New ExcelEngine()
+        Try
         Dim excelApp As IApplication = excelEngine.Excel
         excelApp.DefaultVersion = ExcelVersion.Excel2016
         Dim workbook As IWorkbook = excelApp.Workbooks.Create(1)
@@ -151,6 +152,7 @@ Partial Module GalreRen_TDS
                     Dim colIndex As Integer = 1
                     For c As Integer = 0 To table.Rows(r).Cells.Count - 1
                         Dim cell As WTableCell = table.Rows(r).Cells(c)
+                        If cell.CellFormat.HorizontalMerge = CellMerge.Continue Then Continue For
 
                         ' --- Read cell text (paragraphs) ---
                         Dim cellText As String = ""
@@ -205,9 +207,11 @@ Partial Module GalreRen_TDS
         ' Save and cleanup
         workbook.SaveAs(excelFile)
         ' The workbook is saved before anything is closed, and the engine is disposed last.
-        wordDoc.Close()
         workbook.Close()
+        Finally
+        wordDoc.Close()
         excelEngine.Dispose()
+        End Try
     End Sub
     Public Sub LoginReportingPortalByChrome()
         Dim strSQLQuery As String
@@ -216,9 +220,9 @@ Partial Module GalreRen_TDS
         Dim strLoginName As String
         Dim strLoginPassword As String
 
-        ' From here on, any failing statement is skipped and execution continues with the next
-        ' one.
-        On Error Resume Next
+        ' From here on, any failing statement jumps to Err_Handle, which reports the error and
+        ' ends the login.
+        On Error GoTo Err_Handle
 
         ' Login details must already be saved for the current lnAssesseeNo under form 61A.
         strSQLQuery = "Select * from TDS_FormLoginDetails where AssesseeNo=" & lnAssesseeNo.ToString & " And FormName='61A'"
@@ -259,7 +263,10 @@ Partial Module GalreRen_TDS
         Thread.Sleep(500)
         ' No captcha text is sent, and the field is left empty.
         Driver.PerformsendKeysById("captchaValue", "")
+        Exit Sub
 
+Err_Handle:
+        ShowErrorMessage("GalreRen TDS - LoginReportingPortalByChrome : " & Err.Description)
     End Sub
     Public Function AmtPartToWords(Amt As Byte) As String
         ' Convert the amount to string
@@ -305,7 +312,8 @@ Partial Module GalreRen_TDS
             If ValueType = 3 Then
                 ' For 245 this builds AmtPartToWords(2) & " Hundred " & AmtPartToWords(45), which
                 ' gives "Two Hundred Forty Five".
-                StrAmtWord = AmtPartToWords(Val(StrAmt)) & " Hundred " & AmtPartToWords(Val(StrAmtPart))
+                StrAmtWord = AmtPartToWords(Val(StrAmt)) & " Hundred"
+                If Val(StrAmtPart) <> 0 Then StrAmtWord = StrAmtWord & " " & AmtPartToWords(Val(StrAmtPart))
             Else
                 Select Case Amt
                     Case 11 : StrAmtWord = "Eleven"
@@ -380,7 +388,7 @@ Err_Handle:
 
             pdfDocument = render.ConvertToPDF(item)
             ' C:\Out\Form16.doc gives C:\Out\Form16.pdf.
-            strpdfPath = item.Replace(".doc", ".pdf")
+            strpdfPath = Path.ChangeExtension(item, ".pdf")
             pdfDocument.Save(strpdfPath)
             pdfDocument.Close()
             ' The intermediate .doc is deleted once the PDF is saved, so only the PDF remains.
