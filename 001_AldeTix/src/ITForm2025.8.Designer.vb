@@ -149,7 +149,7 @@ Partial Class ITForm2025
         Me.sprTDSRateNRI_Sheet1.Cells.Get(2, 1).Value = "192A"
         Me.sprTDSRateNRI_Sheet1.Cells.Get(2, 2).BackColor = System.Drawing.Color.Transparent
         Me.sprTDSRateNRI_Sheet1.Cells.Get(2, 2).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Left
-        Me.sprTDSRateNRI_Sheet1.Cells.Get(2, 2).Locked = False
+        Me.sprTDSRateNRI_Sheet1.Cells.Get(2, 2).Locked = True
         Me.sprTDSRateNRI_Sheet1.Cells.Get(2, 2).Value = "Any payment of accumulated balance due to an employee"
         Me.sprTDSRateNRI_Sheet1.Cells.Get(2, 3).BackColor = System.Drawing.Color.Transparent
         Me.sprTDSRateNRI_Sheet1.Cells.Get(2, 3).Locked = True
