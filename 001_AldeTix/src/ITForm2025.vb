@@ -7,12 +7,12 @@ Partial Public Class ITForm2025
     ''' </summary>
     Private Sub txtSearch_TextChanged(sender As Object, e As EventArgs) Handles txtSearch.TextChanged
 
-        ' Contains is case-sensitive, so upper-casing the search means a row matches only where
-        ' the cell text holds the term in upper case.
+        ' Contains is case-sensitive, so both the search and the cell text are upper-cased before
+        ' they are compared.
         Dim Searchstr As String = UCase(txtSearch.Text)
 
-        ' Any other selection, radSection or radDueDate, falls to the last branch and filters the
-        ' proposed-rate sheet.
+        ' radDueDate filters the due date chart; any other selection, radSection, falls to the
+        ' last branch and filters the proposed-rate sheet.
         If radITForm.Checked = True Then
 
             ' Rows 0 and 1 are never hidden by the search, and rows past the last non-empty one
@@ -22,8 +22,8 @@ Partial Public Class ITForm2025
                 If Searchstr <> "" Then
                     ' Only the first three columns are searched; a match in any one keeps the row
                     ' visible.
-                    If sprITForm2026_Sheet1.Cells(i, 0).Text.Contains(Searchstr) _
-                                                  Or sprITForm2026_Sheet1.Cells(i, 1).Text.Contains(Searchstr) Or sprITForm2026_Sheet1.Cells(i, 2).Text.Contains(Searchstr) Then
+                    If UCase(sprITForm2026_Sheet1.Cells(i, 0).Text).Contains(Searchstr) _
+                                                  Or UCase(sprITForm2026_Sheet1.Cells(i, 1).Text).Contains(Searchstr) Or UCase(sprITForm2026_Sheet1.Cells(i, 2).Text).Contains(Searchstr) Then
                         sprITForm2026_Sheet1.Rows(i).Visible = True
                     Else
                         sprITForm2026_Sheet1.Rows(i).Visible = False
@@ -35,8 +35,8 @@ Partial Public Class ITForm2025
         ElseIf rdoTDSResident.Checked = True Then
             For i As Int16 = 2 To sprTDSRateResident_Sheet1.NonEmptyRowCount - 1
                 If Searchstr <> "" Then
-                    If sprTDSRateResident_Sheet1.Cells(i, 0).Text.Contains(Searchstr) _
-                                                  Or sprTDSRateResident_Sheet1.Cells(i, 1).Text.Contains(Searchstr) Or sprTDSRateResident_Sheet1.Cells(i, 2).Text.Contains(Searchstr) Then
+                    If UCase(sprTDSRateResident_Sheet1.Cells(i, 0).Text).Contains(Searchstr) _
+                                                  Or UCase(sprTDSRateResident_Sheet1.Cells(i, 1).Text).Contains(Searchstr) Or UCase(sprTDSRateResident_Sheet1.Cells(i, 2).Text).Contains(Searchstr) Then
                         sprTDSRateResident_Sheet1.Rows(i).Visible = True
                     Else
                         sprTDSRateResident_Sheet1.Rows(i).Visible = False
@@ -48,8 +48,8 @@ Partial Public Class ITForm2025
         ElseIf rdoTDSNRI.Checked = True Then
             For i As Int16 = 2 To sprTDSRateNRI_Sheet1.NonEmptyRowCount - 1
                 If Searchstr <> "" Then
-                    If sprTDSRateNRI_Sheet1.Cells(i, 0).Text.Contains(Searchstr) _
-                                       Or sprTDSRateNRI_Sheet1.Cells(i, 1).Text.Contains(Searchstr) Or sprTDSRateNRI_Sheet1.Cells(i, 2).Text.Contains(Searchstr) Then
+                    If UCase(sprTDSRateNRI_Sheet1.Cells(i, 0).Text).Contains(Searchstr) _
+                                       Or UCase(sprTDSRateNRI_Sheet1.Cells(i, 1).Text).Contains(Searchstr) Or UCase(sprTDSRateNRI_Sheet1.Cells(i, 2).Text).Contains(Searchstr) Then
                         sprTDSRateNRI_Sheet1.Rows(i).Visible = True
                     Else
                         sprTDSRateNRI_Sheet1.Rows(i).Visible = False
@@ -61,8 +61,8 @@ Partial Public Class ITForm2025
         ElseIf rdoTCS.Checked = True Then
             For i As Int16 = 2 To sprTCSRate_Sheet1.NonEmptyRowCount - 1
                 If Searchstr <> "" Then
-                    If sprTCSRate_Sheet1.Cells(i, 0).Text.Contains(Searchstr) _
-                                       Or sprTCSRate_Sheet1.Cells(i, 1).Text.Contains(Searchstr) Or sprTCSRate_Sheet1.Cells(i, 2).Text.Contains(Searchstr) Then
+                    If UCase(sprTCSRate_Sheet1.Cells(i, 0).Text).Contains(Searchstr) _
+                                       Or UCase(sprTCSRate_Sheet1.Cells(i, 1).Text).Contains(Searchstr) Or UCase(sprTCSRate_Sheet1.Cells(i, 2).Text).Contains(Searchstr) Then
                         sprTCSRate_Sheet1.Rows(i).Visible = True
                     Else
                         sprTCSRate_Sheet1.Rows(i).Visible = False
@@ -71,12 +71,26 @@ Partial Public Class ITForm2025
                     sprTCSRate_Sheet1.Rows(i).Visible = True
                 End If
             Next
+        ElseIf radDueDate.Checked = True Then
+            For i As Int16 = 2 To sprDueDateChart_Sheet1.NonEmptyRowCount - 1
+                If Searchstr <> "" Then
+                    ' The due date chart has two columns.
+                    If UCase(sprDueDateChart_Sheet1.Cells(i, 0).Text).Contains(Searchstr) _
+                                       Or UCase(sprDueDateChart_Sheet1.Cells(i, 1).Text).Contains(Searchstr) Then
+                        sprDueDateChart_Sheet1.Rows(i).Visible = True
+                    Else
+                        sprDueDateChart_Sheet1.Rows(i).Visible = False
+                    End If
+                Else
+                    sprDueDateChart_Sheet1.Rows(i).Visible = True
+                End If
+            Next
         Else
 
             For i As Int16 = 2 To sprproposedTDSRate_Sheet1.NonEmptyRowCount - 1
                 If Searchstr <> "" Then
-                    If sprproposedTDSRate_Sheet1.Cells(i, 0).Text.Contains(Searchstr) _
-                                                  Or sprproposedTDSRate_Sheet1.Cells(i, 1).Text.Contains(Searchstr) Or sprproposedTDSRate_Sheet1.Cells(i, 2).Text.Contains(Searchstr) Then
+                    If UCase(sprproposedTDSRate_Sheet1.Cells(i, 0).Text).Contains(Searchstr) _
+                                                  Or UCase(sprproposedTDSRate_Sheet1.Cells(i, 1).Text).Contains(Searchstr) Or UCase(sprproposedTDSRate_Sheet1.Cells(i, 2).Text).Contains(Searchstr) Then
                         sprproposedTDSRate_Sheet1.Rows(i).Visible = True
                     Else
                         sprproposedTDSRate_Sheet1.Rows(i).Visible = False
