@@ -104,13 +104,19 @@ Permission:
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
         If MsgBox("Do you want to Close the TaxPro e-TDS Software", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             If blnAskForBackup = True Then
+                ' Users without backup permission end here without being offered a backup.
+                If blnEnablePasswordSecurity = True And strAccessLevel <> "Admin" Then
+                    If GetModulePermission("Backup") = "No" Then End
+                End If
                 If MsgBox("Do you want to take the Backup of TaxPro e-TDS?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                     ' The connection is closed before the backup utility is launched. End then
                     ' stops this process at once, without the normal form closing sequence.
                     cnTPTDS.Close()
                     ' "BackUpFromTDS" is the argument used when leaving through Exit; the Backup
                     ' menu passes "BackUp" instead.
-                    Shell(Application.StartupPath & "\VelteLor.exe BackUpFromTDS", AppWinStyle.NormalFocus)
+                    If System.IO.File.Exists(Application.StartupPath & "\VelteLor.exe") = True Then
+                        Shell(Application.StartupPath & "\VelteLor.exe BackUpFromTDS", AppWinStyle.NormalFocus)
+                    End If
                     End
                 Else
                     End
