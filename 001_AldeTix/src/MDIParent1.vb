@@ -31,7 +31,9 @@ Partial Public Class MDIParent1
         If GalreRen_TDS.dsApplicationSetting.Tables(0).Select("KeyName ='ServerType'").Length > 0 Then
             ' Cloud server and MySQL setups end here, with no prompt, backup offer or last-seen
             ' update.
-            If GalreRen_TDS.dsApplicationSetting.Tables(0).Select("KeyName ='ServerType'")(0).Item("KeyValue") = "CloudServer" Then
+            Dim blnCloudServer As Boolean = False
+            blnCloudServer = (GalreRen_TDS.dsApplicationSetting.Tables(0).Select("KeyName ='ServerType'")(0).Item("KeyValue") = "CloudServer")
+            If blnCloudServer Then
                 End
             End If
         End If
@@ -54,7 +56,9 @@ Partial Public Class MDIParent1
                         strPermission = GalreRen_TDS.GetModulePermission("Backup")
                         If strPermission = "No" Then
                             On Error Resume Next
+                            GalreRen_TDS.AutoRunMailManager("Close")
                             Application.Exit()
+                            End
                         End If
 
                     End If
