@@ -28,9 +28,10 @@ Public Module TDSSDModule
         ' Pending window messages are processed before the certificate lookup starts.
         Application.DoEvents()
         Dim CertList As New List(Of CertificateItem)
+        Dim st As X509Store = Nothing
         CertList = TDSSDSec195.GetCertificateList(AuthPAN)
         If CertList.Count > 0 Then
-            Dim st As New X509Store(StoreName.My, StoreLocation.CurrentUser)
+            st = New X509Store(StoreName.My, StoreLocation.CurrentUser)
             st.Open(OpenFlags.ReadOnly)
             ' Only the first listed certificate is looked up. With validOnly True, a certificate
             ' that fails chain validation is not found, and the sub then ends with no file and no
@@ -46,6 +47,7 @@ Public Module TDSSDModule
         End If
 
 L0:
+        If st IsNot Nothing Then st.Close()
         Exit Sub
 L1:
         MsgBox("frmForm24Q - GenerateSignatureFile :" & vbCrLf & Err.Description)
