@@ -34,9 +34,9 @@ Module TDSSDSec195
                     MessageBox.Show("PAN HASH NOT PRESENT IN DSC")
                 Else
                     Using sha256 = System.Security.Cryptography.SHA256.Create()
-                        ' The PAN is upper-cased but not trimmed, so a leading or trailing space
-                        ' gives a different hash. GetCertificateList trims before hashing.
-                        Dim data = sha256.ComputeHash(System.Text.Encoding.UTF8.GetBytes(PAN.ToUpper()))
+                        ' The PAN is upper-cased and trimmed before hashing, as in
+                        ' GetCertificateList.
+                        Dim data = sha256.ComputeHash(System.Text.Encoding.UTF8.GetBytes(PAN.ToUpper().Trim()))
                         Dim sBuilder As New System.Text.StringBuilder()
                         ' Loop through each byte of the hashed data 
                         ' and format each one as a hexadecimal string.
@@ -303,8 +303,10 @@ Module TDSSDSec195
             End If
             ' The signature covers the file's bytes exactly as on disk, so any later change to the
             ' XML, even whitespace, invalidates it. Each helper below shows its own message and
-            ' returns an empty string on failure, and the remaining steps still run.
+            ' returns an empty string on failure. An empty signature stops here; after the other
+            ' helpers the remaining steps still run.
             Dim SignedString As String = SignDataWithDSC(SignatoryCertificate, IO.File.ReadAllBytes(XMLFilePath))
+            If String.IsNullOrEmpty(SignedString) Then Return
             Dim FileDetail As String = GetSignatureDetailXML(_BasicDetail, SignedString)
             Dim SignFileDetail As New SignatureFileDetails()
             Dim MyKey As String = ""
@@ -351,6 +353,7 @@ Module TDSSDSec195
                 Return
             End If
             Dim SignedString As String = SignDataWithDSC(SignatoryCertificate, IO.File.ReadAllBytes(ZipFilePath))
+            If String.IsNullOrEmpty(SignedString) Then Return
             Dim FileDetail As String = GetSignatureDetailXML(_BasicDetail, SignedString)
             Dim SignFileDetail As New SignatureFileDetails()
             Dim MyKey As String = ""
@@ -394,12 +397,13 @@ Module TDSSDSec195
                 .userID = EFilingUserId
                 .uniqueId = Guid.NewGuid().ToString()
             End With
-            ' The signed text is the upper-cased GUID, the user ID, the PAN exactly as passed and
+            ' The signed text is the upper-cased GUID, the user ID, the stored pan field and
             ' the type, joined with no separators. An example is "1B4E28BA-…" & "USER1" &
-            ' "abcde1234f" & type. The pan field above is upper-cased and trimmed, but this copy
-            ' is not. The stored uniqueId stays lower case.
-            Dim Modifier As String = SignatoryDetails.uniqueId.ToUpper() & EFilingUserId & DSCPan & SignatoryDetails.type
+            ' "ABCDE1234F" & type. The pan field above is upper-cased and trimmed, and this copy
+            ' matches it. The stored uniqueId stays lower case.
+            Dim Modifier As String = SignatoryDetails.uniqueId.ToUpper() & EFilingUserId & SignatoryDetails.pan & SignatoryDetails.type
             Dim SignedString As String = SignDataWithDSC(SignatoryCertificate, Text.Encoding.UTF8.GetBytes(Modifier))
+            If String.IsNullOrEmpty(SignedString) Then Return
             SignatoryDetails.signature = SignedString
             Dim FileDetail As String = GetSignatureDetailXML(SignatoryDetails)
             Dim SignFileDetail As New SignatureFileDetails()
@@ -437,7 +441,7 @@ Module TDSSDSec195
                     ' With no AuthPAN, every certificate that passes the store filter is listed.
                     If Not String.IsNullOrEmpty(AuthPAN) Then
                         Using sha256 = System.Security.Cryptography.SHA256.Create()
-                            ' The PAN is trimmed and upper-cased before hashing here, unlike in
+                            ' The PAN is trimmed and upper-cased before hashing here, as in
                             ' IsPANVerifiedWithDSC.
                             Dim data = sha256.ComputeHash(System.Text.Encoding.UTF8.GetBytes(AuthPAN.ToUpper().Trim()))
                             Dim sBuilder As New System.Text.StringBuilder()
@@ -467,6 +471,7 @@ Module TDSSDSec195
                 End Try
             End If
         Next
+        store.Close()
         Return _CertificateList
     End Function
 End Module
