@@ -85,6 +85,7 @@ Partial Module GalreRen_TDS
                     strSourceString = strSourceString.Replace(Chr(i), "")
             End Select
         Next
+        strSourceString = strSourceString.Trim(Chr(34))
 
         Return strSourceString
     End Function
@@ -130,7 +131,7 @@ Partial Module GalreRen_TDS
                 strStateCode = "15"
             Case "KERALA"
                 strStateCode = "16"
-            Case "LAKHSWADEEP"
+            Case "LAKHSWADEEP", "LAKSHADWEEP"
                 strStateCode = "17"
             Case "MADHYA PRADESH"
                 strStateCode = "18"
