@@ -446,7 +446,7 @@ Partial Module GalreRen_TDS
 
                             End If
                             ' This is the second part: 1.5% up to the challan month, counted from
-                            ' June 2010. A challan on 15/09/2010 gives 9 − 6 + 1 = 4 months.
+                            ' July 2010. A challan on 15/09/2010 gives 9 − 6 = 3 months.
                             If intAug10monthnum = intChallanmonth1 And strpointchallanyear = endyear Then
                                 If Val(strpointchallanyear) > endyear Then
                                     intsecondmonth = intChallanmonth1 + (12 * (Val(strpointchallanyear) - Val(endyear))) - intAug10monthnum - 1
@@ -456,15 +456,15 @@ Partial Module GalreRen_TDS
                             Else
                                 If intChallanDay > intAug10Month Then
                                     If Val(strpointchallanyear) > endyear Then
-                                        intsecondmonth = intChallanmonth1 + (12 * (Val(strpointchallanyear) - Val(endyear))) - intAug10monthnum + 1
+                                        intsecondmonth = intChallanmonth1 + (12 * (Val(strpointchallanyear) - Val(endyear))) - intAug10monthnum
                                     Else
-                                        intsecondmonth = intChallanmonth1 - intAug10monthnum + 1
+                                        intsecondmonth = intChallanmonth1 - intAug10monthnum
                                     End If
                                 Else
                                     If Val(strpointchallanyear) > endyear Then
-                                        intsecondmonth = intChallanmonth1 + (12 * (Val(strpointchallanyear) - Val(endyear))) - intAug10monthnum + 1
+                                        intsecondmonth = intChallanmonth1 + (12 * (Val(strpointchallanyear) - Val(endyear))) - intAug10monthnum
                                     Else
-                                        intsecondmonth = intChallanmonth1 - intAug10monthnum + 1
+                                        intsecondmonth = intChallanmonth1 - intAug10monthnum
                                     End If
                                 End If
 
@@ -730,12 +730,12 @@ Partial Module GalreRen_TDS
                             Else
                                 ' A challan month below 7 means the challan is in a later year,
                                 ' since challans here are after 1 July 2010. A challan on
-                                ' 10/02/2011 gives 2 + 12 − 7 = 7 months when its day is past the
-                                ' 1st.
+                                ' 10/02/2011 gives 2 + 12 − 7 + 1 = 8 months when its day is past
+                                ' the 1st.
                                 If intChallanmonth1 < intAug10monthnum + 1 Then
                                     If intChallanDay > 1 Then
                                         If Val(strpointchallanyear) > endyear Then
-                                            intsecondmonth = intChallanmonth1 + (12 * (Val(strpointchallanyear) - Val(endyear))) - (intAug10monthnum + 1)
+                                            intsecondmonth = intChallanmonth1 + (12 * (Val(strpointchallanyear) - Val(endyear))) - (intAug10monthnum + 1) + 1
                                         Else
                                             intsecondmonth = intChallanmonth1 - (intAug10monthnum + 1)
                                         End If
