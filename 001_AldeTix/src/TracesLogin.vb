@@ -16,6 +16,8 @@ Public Class TracesLogin
     Dim userId As String = frmAssesseeIndex.txtTAN.Text
     Dim password As String = frmAssesseeIndex.txtTRACESPassword.Text
 
+    Dim loginSequenceStarted As Boolean = False
+
     Private Sub FillLogin()
 
         WebView21.Focus()
@@ -90,10 +92,13 @@ Public Class TracesLogin
     End Sub
 
     ''' <summary>
-    ''' Fires after every navigation in this control, including pages reached after login, so the
-    ''' whole keystroke sequence runs again each time.
+    ''' Fires after every navigation in this control, including pages reached after login, but the
+    ''' keystroke sequence runs only for the first one.
     ''' </summary>
     Private Async Sub WebView21_NavigationCompleted(sender As Object, e As Microsoft.Web.WebView2.Core.CoreWebView2NavigationCompletedEventArgs) Handles WebView21.NavigationCompleted
+
+        If loginSequenceStarted Then Return
+        loginSequenceStarted = True
 
         ' Task.Delay waits without blocking the UI thread, unlike the Thread.Sleep calls below.
         Await Task.Delay(7000)
