@@ -12,18 +12,22 @@ Public Class clsAutoUpdate
             Dim strData As String
             Dim strUrl As String
             strUrl = "https://crm.vendor.example/api/productversion?productname=TaxPro%20e-TDS&type=AutoUpdate"
-            reader = New StreamReader(webClient.OpenRead(strUrl))
-            strData = reader.ReadToEnd()
+            Try
+                reader = New StreamReader(webClient.OpenRead(strUrl))
+                strData = reader.ReadToEnd()
+            Finally
+                If reader IsNot Nothing Then reader.Dispose()
+                webClient.Dispose()
+            End Try
             responseProductVersion = JsonConvert.DeserializeObject(Of APIResp)(strData)
             If responseProductVersion.Status_cd = "1" Then
                 objProductDetails = JsonConvert.DeserializeObject(Of DownloadProductLink)(responseProductVersion.Data)
                 strOnlineVersion = objProductDetails.Version
                 strUpdateLink = objProductDetails.ProductLink
-                If Not String.IsNullOrEmpty(objProductDetails.UpdateDetails) Then
-                    objUpdateDetails = JsonConvert.DeserializeObject(Of UpdateDetsils)(objProductDetails.UpdateDetails)
-                    If strSWversion <> strOnlineVersion Or blnUpdateManually = True Then
-                        blnUpdateManually = False
-                        Dim _notify As New NotifyIcon
+                If strSWversion <> strOnlineVersion Or blnUpdateManually = True Then
+                    blnUpdateManually = False
+                    Dim _notify As New NotifyIcon
+                    Try
                         _notify.Icon = System.Drawing.SystemIcons.Application
                         _notify.BalloonTipTitle = "TaxPro Auto Update"
                         _notify.BalloonTipText = "Update available." & vbCrLf & "Trying to Download and Install new Version TaxPro e-TDS " & strOnlineVersion & " in background."
@@ -31,7 +35,13 @@ Public Class clsAutoUpdate
                         _notify.Visible = True
                         _notify.ShowBalloonTip(30)
                         Dim isUpdated As Boolean = TaxProUpdate.Updater.Update(strUpdateLink)
-                    End If
+                    Finally
+                        _notify.Visible = False
+                        _notify.Dispose()
+                    End Try
+                End If
+                If Not String.IsNullOrEmpty(objProductDetails.UpdateDetails) Then
+                    objUpdateDetails = JsonConvert.DeserializeObject(Of UpdateDetsils)(objProductDetails.UpdateDetails)
                     If Not String.IsNullOrEmpty(objUpdateDetails.ChangesInVersion) Then
                         strUpdateMsg = objUpdateDetails.ChangesInVersion
                     End If
