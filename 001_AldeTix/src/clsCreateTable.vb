@@ -273,7 +273,7 @@ L0:
                 End If
             End If
 
-            strSql = "ALTER TABLE tds_assesseeinfo modify `AssesseeNo` `AssesseeNo` BIGINT(20) NOT NULL AUTO_INCREMENT  ;"
+            strSql = "ALTER TABLE tds_assesseeinfo modify `AssesseeNo` BIGINT(20) NOT NULL AUTO_INCREMENT  ;"
             ' The first statements run through a MySqlCommand on cnTPTDSMySql directly. From
             ' TDS_CustomizeSection on, they go through RunSqlResumeNext. Either way, an error
             ' moves on to the next line.
