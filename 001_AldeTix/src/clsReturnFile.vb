@@ -80,9 +80,9 @@ Public Class clsReturnFile
                 End If
                 If Text.RegularExpressions.Regex.IsMatch(temp.ToString(), "Filing Type :") And temp.Length >= 8 Then
                     ' "Filing Type :" is 13 characters long. When the line starts with it, this
-                    ' takes the 8 characters after the label, and longer values are cut to 8. The
-                    ' line must be at least 21 characters long for Substring to succeed.
-                    objReturn.fillingType = Trim(temp.Substring(13, 8))
+                    ' takes the 8 characters after the label, and longer values are cut to 8. A
+                    ' shorter line gives whatever follows the label.
+                    objReturn.fillingType = Trim(Mid(temp, 14, 8).Replace(vbCr, ""))
                 End If
                 If Text.RegularExpressions.Regex.IsMatch(temp.ToString(), "Status :") Then
                     ' The label is removed wherever it appears and the rest is trimmed, so any
@@ -336,7 +336,7 @@ Public Class clsReturnFile
                     strFD = ""
                 End If
                 If Text.RegularExpressions.Regex.IsMatch(temp.ToString(), "Filing Type :") And temp.Length >= 8 Then
-                    objReturn.fillingType = Trim(temp.Substring(13, 8))
+                    objReturn.fillingType = Trim(Mid(temp, 14, 8).Replace(vbCr, ""))
                 End If
                 If Text.RegularExpressions.Regex.IsMatch(temp.ToString(), "Status :") Then
                     objReturn.Status = Trim(temp.Replace("Status :", "").Replace(vbCr, "").Replace(vbLf, ""))
@@ -451,7 +451,7 @@ Public Class clsReturnFile
                     strFD = ""
                 End If
                 If Text.RegularExpressions.Regex.IsMatch(temp.ToString(), "Filing Type :") And temp.Length >= 8 Then
-                    objReturn.fillingType = Trim(temp.Substring(13, 8))
+                    objReturn.fillingType = Trim(Mid(temp, 14, 8).Replace(vbCr, ""))
                 End If
                 If Text.RegularExpressions.Regex.IsMatch(temp.ToString(), "Status :") Then
                     objReturn.Status = Trim(temp.Replace("Status :", "").Replace(vbCr, "").Replace(vbLf, ""))
