@@ -16,6 +16,7 @@ Public Class clsTracesLogin
             strWebbrowser = "Chrome"
         End If
         Dim driver1 = New DriverForAutomation(strWebbrowser)
+        Try
         driver1.Navigate("https://onlineservices.tin.egov.proteantech.in/TIN/JSP/etbaf/ViewBIN.jsp")
 
         ' Keeps the UI responsive while waiting for the "BIN View" heading. No field is filled
@@ -54,7 +55,9 @@ Public Class clsTracesLogin
                 driver1.PerformDropdownselectByTextByName("tyear", strfyear + 1)
         End Select
 
-        driver1.DisposeForDriver(strWebbrowser)
+        Finally
+            driver1.DisposeForDriver(strWebbrowser)
+        End Try
     End Sub
 
     Public Sub CRMLogin()
