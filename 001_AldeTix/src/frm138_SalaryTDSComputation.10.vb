@@ -167,6 +167,7 @@ Partial Public Class frm138_SalaryTDSComputation
         sprEntry_Sheet1.Cells(2, 7).Text = ""
         sprEntry_Sheet1.Cells(3, 7).Text = ""
         sprEntry_Sheet1.Cells(4, 7).Text = ""
+        sprEntry_Sheet1.Cells(5, 7).Text = ""
 
     End Sub
     Private Sub btnDownloadChallan_Click(sender As Object, e As EventArgs) Handles btnDownloadChallan.Click
@@ -309,12 +310,13 @@ Partial Public Class frm138_SalaryTDSComputation
         Else
             Dim ds As MySqlDataReader
             ds = Connect.GetReaderMysql(strQuery)
+            Try
             If ds.Read Then
                 If cboReturnType.Text = "Revised" Then cboUpdationMode.Text = GetSafeValue(ds, "UpdationMode", "")
 
                 ' Only a value equal to 1 shows Yes. Anything else, including an empty field,
                 ' shows No.
-                Select Case GetSafeValue(ds, "SurchargeApplicable", "")
+                Select Case Val(Convert.ToString(GetSafeValue(ds, "SurchargeApplicable", "")))
                     Case 1
                         sprEntry_Sheet1.Cells(0, 3).Text = "Yes"
                     Case Else
@@ -352,7 +354,9 @@ Partial Public Class frm138_SalaryTDSComputation
                 sprEntry_Sheet1.Cells(4, 7).Text = GetSafeValue(ds, "DOB", "")
                 sprEntry_Sheet1.Cells(5, 7).Text = GetSafeValue(ds, "Pancounter", "")
             End If
-            ds.Close()
+            Finally
+                ds.Close()
+            End Try
         End If
 
     End Sub
