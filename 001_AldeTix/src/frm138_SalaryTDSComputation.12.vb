@@ -266,7 +266,7 @@ Partial Public Class frm138_SalaryTDSComputation
             ' is listed twice. The rows land after those, because i still holds the next free row.
             If strChallanMID <> "" Then
                 strSQL = "Select * From " & strChallanMasterTable & " Where AssesseeNo =" & lblAssesseeNo.Text & " And FY = '" & EscapeSqlText(lblFY.Text) & "' " & _
-                                " And Quarter ='" & EscapeSqlText(cboQuarter.Text) & "' And ReturnType ='" & EscapeSqlText(cboReturnType.Text) & "' And FormType ='138' " & _
+                                IIf(cboQuarter.Text = "All", "", " And Quarter ='" & EscapeSqlText(cboQuarter.Text) & "'") & " And ReturnType ='" & EscapeSqlText(cboReturnType.Text) & "' And FormType ='138' " & _
                                 " And ChallanID NOT IN(" & strChallanMID & ")"
             Else
                  ' With no tagged IDs, every matching challan for the assessee, financial year,
@@ -408,6 +408,8 @@ Partial Public Class frm138_SalaryTDSComputation
 
             ' The row index restarts at 0 because this branch fills the grid from its first row.
             i = 0
+            sprChallan_Sheet1.RowCount = 0
+            sprChallan_Sheet1.RowCount = 20
 
             If blnIsMySql = False Then
                 Dim rdrExists As SqlDataReader = GetReader(strSQL)
