@@ -79,7 +79,7 @@ Partial Public Class frm138_SalaryTDSComputation
                         If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                             strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "'   "
                         Else
-                            strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "'  And Branch ='" & cboBranch.Text & "'  "
+                            strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "'  And Branch ='" & EscapeSqlText(cboBranch.Text) & "'  "
 
                         End If
 
@@ -87,7 +87,7 @@ Partial Public Class frm138_SalaryTDSComputation
                         If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                             strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "'  "
                         Else
-                            strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                            strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & EscapeSqlText(cboBranch.Text) & "'  "
                         End If
 
                     Case "Blank"
@@ -102,10 +102,10 @@ Partial Public Class frm138_SalaryTDSComputation
 
                         Else
                             If blnIsMySql = False Then
-                                strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And ISNULL(PANFlag,'') ='' And Branch ='" & cboBranch.Text & "'  "
+                                strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And ISNULL(PANFlag,'') ='' And Branch ='" & EscapeSqlText(cboBranch.Text) & "'  "
 
                             Else
-                                strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And IfNULL(PANFlag,'') ='' And Branch ='" & cboBranch.Text & "'  "
+                                strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And IfNULL(PANFlag,'') ='' And Branch ='" & EscapeSqlText(cboBranch.Text) & "'  "
 
                             End If
 
@@ -119,7 +119,7 @@ Partial Public Class frm138_SalaryTDSComputation
                         If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                             strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "'   "
                         Else
-                            strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "'  And Branch ='" & cboBranch.Text & "'  "
+                            strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "'  And Branch ='" & EscapeSqlText(cboBranch.Text) & "'  "
 
                         End If
 
@@ -127,7 +127,7 @@ Partial Public Class frm138_SalaryTDSComputation
                         If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                             strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "'   "
                         Else
-                            strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                            strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & EscapeSqlText(cboBranch.Text) & "'  "
 
                         End If
 
@@ -143,10 +143,10 @@ Partial Public Class frm138_SalaryTDSComputation
 
                         Else
                             If blnIsMySql = False Then
-                                strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
+                                strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & EscapeSqlText(cboBranch.Text) & "'  "
 
                             Else
-                                strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
+                                strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' And Branch ='" & EscapeSqlText(cboBranch.Text) & "'  "
 
                             End If
 
@@ -172,10 +172,10 @@ Partial Public Class frm138_SalaryTDSComputation
 
                             Else
                                 If blnIsMySql = False Then
-                                    strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                    strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And Branch ='" & EscapeSqlText(cboBranch.Text) & "'  "
 
                                 Else
-                                    strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                    strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And Branch ='" & EscapeSqlText(cboBranch.Text) & "'  "
 
                                 End If
 
@@ -193,10 +193,10 @@ Partial Public Class frm138_SalaryTDSComputation
 
                             Else
                                 If blnIsMySql = False Then
-                                    strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                    strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & EscapeSqlText(cboBranch.Text) & "'  "
 
                                 Else
-                                    strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                    strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & EscapeSqlText(cboBranch.Text) & "'  "
 
                                 End If
 
@@ -214,10 +214,10 @@ Partial Public Class frm138_SalaryTDSComputation
 
                             Else
                                 If blnIsMySql = False Then
-                                    strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
+                                    strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & EscapeSqlText(cboBranch.Text) & "'  "
 
                                 Else
-                                    strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And IfNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
+                                    strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And IfNULL(PANFlag ,'')='' And Branch ='" & EscapeSqlText(cboBranch.Text) & "'  "
 
                                 End If
 
@@ -232,7 +232,7 @@ Partial Public Class frm138_SalaryTDSComputation
                                 strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(CInt(Val(cboChallanID.Text) - 1), 1).Text & " And ReturnType='" & cboReturnType.Text & "'  "
 
                             Else
-                                strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(CInt(Val(cboChallanID.Text) - 1), 1).Text & " And ReturnType='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(CInt(Val(cboChallanID.Text) - 1), 1).Text & " And ReturnType='" & cboReturnType.Text & "' And Branch ='" & EscapeSqlText(cboBranch.Text) & "'  "
 
                             End If
 
@@ -241,7 +241,7 @@ Partial Public Class frm138_SalaryTDSComputation
                                 strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(CInt(Val(cboChallanID.Text) - 1), 1).Text & " And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "'  "
 
                             Else
-                                strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(CInt(Val(cboChallanID.Text) - 1), 1).Text & " And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(CInt(Val(cboChallanID.Text) - 1), 1).Text & " And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & EscapeSqlText(cboBranch.Text) & "'  "
 
                             End If
 
@@ -257,10 +257,10 @@ Partial Public Class frm138_SalaryTDSComputation
 
                             Else
                                 If blnIsMySql = False Then
-                                    strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(CInt(Val(cboChallanID.Text) - 1), 1).Text & " And ReturnType='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
+                                    strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(CInt(Val(cboChallanID.Text) - 1), 1).Text & " And ReturnType='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & EscapeSqlText(cboBranch.Text) & "'  "
 
                                 Else
-                                    strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(CInt(Val(cboChallanID.Text) - 1), 1).Text & " And ReturnType='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
+                                    strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(CInt(Val(cboChallanID.Text) - 1), 1).Text & " And ReturnType='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' And Branch ='" & EscapeSqlText(cboBranch.Text) & "'  "
 
                                 End If
 
@@ -285,10 +285,10 @@ Partial Public Class frm138_SalaryTDSComputation
 
                             Else
                                 If blnIsMySql = False Then
-                                    strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "' "
+                                    strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And Branch ='" & EscapeSqlText(cboBranch.Text) & "' "
 
                                 Else
-                                    strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "' "
+                                    strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And Branch ='" & EscapeSqlText(cboBranch.Text) & "' "
 
                                 End If
 
@@ -306,10 +306,10 @@ Partial Public Class frm138_SalaryTDSComputation
 
                             Else
                                 If blnIsMySql = False Then
-                                    strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                    strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & EscapeSqlText(cboBranch.Text) & "'  "
 
                                 Else
-                                    strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                    strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & EscapeSqlText(cboBranch.Text) & "'  "
 
                                 End If
 
@@ -327,10 +327,10 @@ Partial Public Class frm138_SalaryTDSComputation
 
                             Else
                                 If blnIsMySql = False Then
-                                    strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'   "
+                                    strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & EscapeSqlText(cboBranch.Text) & "'   "
 
                                 Else
-                                    strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And IfNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'   "
+                                    strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And IfNULL(PANFlag ,'')='' And Branch ='" & EscapeSqlText(cboBranch.Text) & "'   "
 
                                 End If
 
@@ -351,7 +351,7 @@ Partial Public Class frm138_SalaryTDSComputation
 
                                 End If
 
-                                strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(CInt(Val(cboChallanID.Text) - 1), 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "' "
+                                strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(CInt(Val(cboChallanID.Text) - 1), 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And Branch ='" & EscapeSqlText(cboBranch.Text) & "' "
 
                             End If
 
@@ -360,7 +360,7 @@ Partial Public Class frm138_SalaryTDSComputation
                                 strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(CInt(Val(cboChallanID.Text) - 1), 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "'  "
 
                             Else
-                                strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(CInt(Val(cboChallanID.Text) - 1), 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'   "
+                                strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(CInt(Val(cboChallanID.Text) - 1), 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & EscapeSqlText(cboBranch.Text) & "'   "
 
                             End If
                         Case "Blank"
@@ -375,10 +375,10 @@ Partial Public Class frm138_SalaryTDSComputation
 
                             Else
                                 If blnIsMySql = False Then
-                                    strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(CInt(Val(cboChallanID.Text) - 1), 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'    "
+                                    strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(CInt(Val(cboChallanID.Text) - 1), 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & EscapeSqlText(cboBranch.Text) & "'    "
 
                                 Else
-                                    strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(CInt(Val(cboChallanID.Text) - 1), 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'    "
+                                    strSql = "Select " & Str & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(CInt(Val(cboChallanID.Text) - 1), 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' And Branch ='" & EscapeSqlText(cboBranch.Text) & "'    "
 
                                 End If
 
