@@ -88,6 +88,7 @@ Partial Public Class frm138_SalaryTDSComputation
             objReader = File.OpenText(OFD.FileName)
         End If
 
+        Try
         If MsgBox("This will clear Challan Details and TDS Transaction for the Selected Criterion from the Database." & vbCrLf + "Do you want to continue?",
         vbExclamation + vbYesNo, "TaxPro Forms") = vbNo Then
             Exit Sub
@@ -297,6 +298,9 @@ Partial Public Class frm138_SalaryTDSComputation
             lblStatus.Text = "File Imported Successfully"
             strConsolidateFilePath24Q = strFilePath
         End If
+        Finally
+            objReader.Close()
+        End Try
     End Sub
 
     Private Shared Function IsDigitsOnly(ByVal strText As String) As Boolean
