@@ -85,12 +85,12 @@ Partial Public Class frm138_SalaryTDSComputation
             drSal("AmountOfTaxDeductedOnSuperannuationFund") = Val(FVUFields(65))
             drSal("GrossTotalIncomeIncludingContribution") = Val(FVUFields(66))
             drSal("PANCounter") = Trim(FVUFields(31))
-            If FVUFields.Length >= 79 Then
+            If FVUFields.Length > 79 Then
                 drSal("OptedNewRegime") = FVUFields(79)
             Else
                 drSal("OptedNewRegime") = ""
             End If
-            If FVUFields.Length >= 80 Then
+            If FVUFields.Length > 80 Then
                 drSal("OtherTDSTCS") = FVUFields(80)
             Else
                 drSal("OtherTDSTCS") = ""
@@ -160,12 +160,12 @@ Partial Public Class frm138_SalaryTDSComputation
             drSal("AverageRateOfDeductionOfTax") = Val(FVUFields(63))
             drSal("AmountOfTaxDeductedOnSuperannuationFund") = Val(FVUFields(64))
             drSal("GrossTotalIncomeIncludingContribution") = Val(FVUFields(65))
-            If FVUFields.Length >= 78 Then
+            If FVUFields.Length > 78 Then
                 drSal("OptedNewRegime") = FVUFields(78)
             Else
                 drSal("OptedNewRegime") = ""
             End If
-            If FVUFields.Length >= 80 Then
+            If FVUFields.Length > 80 Then
                 drSal("OtherTDSTCS") = FVUFields(80)
             Else
                 drSal("OtherTDSTCS") = ""
@@ -206,7 +206,7 @@ ErrHand1:
                 sql = "Insert Into " & strSQL &
                         "(AssesseeNo,ReturnType,SalaryID,SectionID,GrossAmount,DeductibleAmount,PAN)" &
                         "Values(" & Val(lblAssesseeNo.Text) & ",'" & Replace(cboReturnType.Text, "'", "''") & "','" & drSal("SalDetRecNo").ToString & "','" & FVUFields(5) & "'," & lnGrossAmountCA & "," & Val(FVUFields(6)) & ",'" & Replace(drSal("PAN").ToString, "'", "''") & "')"
-                If cboReturnType.Text = "Revisied" Or strTypeOfFile = "Consolidate" Then
+                If cboReturnType.Text = "Revised" Or strTypeOfFile = "Consolidate" Then
                     If FVUFields(5) = "80C" Or FVUFields(5) = "80CCC" Or FVUFields(5) = "80CCD(1)" Then
                         lnTaxPayable += Val(FVUFields(6))
                     End If
@@ -224,8 +224,8 @@ ErrHand1:
         Connect.RunSql(sql)
         sql = "Select * From " & strSQL & ""
         tblTDSChapVIA = Connect.GetTable(sql)
-        If cboReturnType.Text = "Revisied" Or strTypeOfFile = "Consolidate" Then
-            drSal("Ded80CCEAdmissible") = Math.Round(lnTaxPayable, 2)
+        If cboReturnType.Text = "Revised" Or strTypeOfFile = "Consolidate" Then
+            drSal("Ded80CCEAdmissible") = Math.Round(Val(drSal("Ded80CCEAdmissible").ToString()) + lnTaxPayable, 2)
         End If
     End Sub
 
