@@ -258,7 +258,7 @@ Partial Public Class frm138_SalaryTDSComputation
             sqlrd1Mysql.Close()
         End If
 
-        UpdateDataSet(strSQL, dt)
+        UpdateDataSet(strSQL1, dt)
         dt.AcceptChanges()
 
         'UPDATE DEDUCTEE NAME IF CHNAGED IN ASSESSMENT YEAR
