@@ -168,6 +168,7 @@ Partial Public Class frm138_SalaryTDSComputation
             drMySql.Close()
         End If
 
+        strSql = "Select * From TDS_DeducteeDetails Where AssesseeNo=-1"
         UpdateDataSet(strSql, obj_DataTable)
         ' Marks the rows from the PAN pass as unchanged. The same table then gets the name-pass
         ' rows, so the second save sees only those as added.
@@ -255,6 +256,7 @@ Partial Public Class frm138_SalaryTDSComputation
             drMySql.Close()
         End If
 
+        strSql = "Select * From TDS_DeducteeDetails Where AssesseeNo=-1"
         UpdateDataSet(strSql, obj_DataTable)
         obj_DataTable.AcceptChanges()
 
