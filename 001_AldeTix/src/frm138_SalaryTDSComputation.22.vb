@@ -37,6 +37,10 @@ Partial Public Class frm138_SalaryTDSComputation
         On Error Resume Next
         ' A fresh document replaces the previous one on each preview, so values from an earlier
         ' challan do not carry over.
+        If Not Report.ReportToView Is Nothing Then
+            Report.ReportToView.Close()
+            Report.ReportToView.Dispose()
+        End If
         Report.ReportToView = Nothing
         Report.ReportToView = New ReportDocument
         ' The report file is looked up under the Reports folder beside the executable.
