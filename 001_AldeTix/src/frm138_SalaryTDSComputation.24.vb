@@ -63,7 +63,9 @@ Partial Public Class frm138_SalaryTDSComputation
             ' is not called.
             If System.IO.File.Exists(destFileName) Then Exit Sub
             Dim FsIn As New System.IO.FileStream(srcFileName, IO.FileMode.Open, IO.FileAccess.Read)
+            Try
             Dim FsOut As New System.IO.FileStream(destFileName, IO.FileMode.Create, IO.FileAccess.Write)
+            Try
             Dim objZip As New ICSharpCode.SharpZipLib.Zip.ZipOutputStream(FsOut)
             Dim objEntry As New ICSharpCode.SharpZipLib.Zip.ZipEntry(IO.Path.GetFileName(srcFileName))
             objZip.PutNextEntry(objEntry)
@@ -72,8 +74,12 @@ Partial Public Class frm138_SalaryTDSComputation
             ' Closing the zip stream writes the central directory, so it must come before the file
             ' stream closes, or the archive is left unreadable.
             objZip.Close()
+            Finally
             FsOut.Close()
+            End Try
+            Finally
             FsIn.Close()
+            End Try
             ' Stopping the timer after a successful zip ends the retries driven by timFVUZip_Tick.
             timFVUZip.Enabled = False
             btnF10_Click(Nothing, Nothing)
@@ -137,8 +143,8 @@ Partial Public Class frm138_SalaryTDSComputation
 
     End Sub
     Private Sub DownLoadCINFileFromChrome()
-        ' Any failing browser step is skipped, and execution carries on with the next statement.
-        On Error Resume Next
+        ' Any failing browser step jumps to the error handler, which reports it.
+        On Error GoTo Err_Handler
         If strWebbrowser = "" Then
             strWebbrowser = "Chrome"
         End If
@@ -167,11 +173,11 @@ Partial Public Class frm138_SalaryTDSComputation
                 ' date range.
                 If sprChallan_Sheet1.Cells(i, 2).Text <> "" Then
                     If IsDate(sprChallan_Sheet1.Cells(i, 14).Text) = True Then
-                        dteTDSSDate = CDate(sprChallan_Sheet1.Cells(i, 14).Text).ToString("dd/MM/yyyy")
+                        dteTDSSDate = CDate(sprChallan_Sheet1.Cells(i, 14).Text)
                         ' The first dated row resets the start to one year before the end date.
                         ' Later rows only move it earlier.
                         If k = 1 Then
-                            dteStartDate = CDate(dteEndDate.AddYears(-1).ToString("dd/MM/yyyy"))
+                            dteStartDate = dteEndDate.AddYears(-1)
                         End If
                         If dteTDSSDate > dteEndDate Then
                             dteEndDate = dteTDSSDate
@@ -186,9 +192,9 @@ Partial Public Class frm138_SalaryTDSComputation
                 End If
             Else
                 If IsDate(sprChallan_Sheet1.Cells(i, 14).Text) = True Then
-                    dteTDSSDate = CDate(sprChallan_Sheet1.Cells(i, 14).Text).ToString("dd/MM/yyyy")
+                    dteTDSSDate = CDate(sprChallan_Sheet1.Cells(i, 14).Text)
                     If k = 1 Then
-                        dteStartDate = CDate(dteEndDate.AddYears(-1).ToString("dd/MM/yyyy"))
+                        dteStartDate = dteEndDate.AddYears(-1)
                     End If
                     If dteTDSSDate > dteEndDate Then
                         dteEndDate = dteTDSSDate
@@ -226,6 +232,7 @@ Partial Public Class frm138_SalaryTDSComputation
 L0:
         Exit Sub
 Err_Handler:
+        If driver IsNot Nothing Then driver.DisposeForDriver(strWebbrowser)
         MsgBox("frm138_SalaryTDSComputation- DownLoadCINFileFromChrome() : " & vbCrLf & Err.Description)
         Resume L0
     End Sub
@@ -237,6 +244,7 @@ Err_Handler:
             strWebbrowser = "Chrome"
         End If
         Dim driver As DriverForAutomation = New DriverForAutomation(strWebbrowser)
+        Try
         driver.Navigate("https://onlineservices.tin.egov-nsdl.com/etaxnew/tdsnontds.jsp")
         driver.PerformScript("sendRequest(281)")
 
@@ -284,7 +292,9 @@ Err_Handler:
         driver.PerformsendKeysByName("Add_MOBILE", frmAssesseeIndex.txtMobile1.Text)
         driver.PerformsendKeysByName("NaturePayment", EncodeNatureOfPayment(sprChallan_Sheet1.Cells(sprChallan_Sheet1.ActiveRowIndex, 3).Text.ToString()))
 
+        Finally
         driver.DisposeForDriver(strWebbrowser)
+        End Try
 
     End Sub
     Private Sub timFVUZip_Tick(sender As Object, e As EventArgs) Handles timFVUZip.Tick
