@@ -20,9 +20,9 @@ Partial Public Class frm138_SalaryTDSComputation
 
 
         Dim objTDS As New clsITD
-        ' A label ending in "2024" gives the year "2024-24". Val drops a leading zero from the
-        ' last two digits.
-        objTDS.loginITD("280", frmAssesseeIndex.txtTAN.Text, frmAssesseeIndex.txtDeductorEfilingOtherFormPassword.Text, Microsoft.VisualBasic.Right(lblFY.Text, 4) & "-" & Val(Microsoft.VisualBasic.Right(lblFY.Text, 2)), data)
+        ' The year argument is the assessment year in the form GetAYIndex reads: lblFY
+        ' "2025-2026" gives "2026-2027".
+        objTDS.loginITD("280", frmAssesseeIndex.txtTAN.Text, frmAssesseeIndex.txtDeductorEfilingOtherFormPassword.Text, Microsoft.VisualBasic.Right(lblFY.Text, 4) & "-" & (Val(Microsoft.VisualBasic.Right(lblFY.Text, 4)) + 1), data)
 
     End Sub
 
@@ -108,8 +108,8 @@ Partial Public Class frm138_SalaryTDSComputation
 
         ' Read rows
         Dim rows As HtmlNodeCollection = tableNode.SelectNodes(".//tr[position() > 1]") ' Skip the header row
-        ' SelectNodes returns Nothing when there are no data rows, so the report must have at
-        ' least one row after the header.
+        ' SelectNodes returns Nothing when there are no data rows, and then no rows are read.
+        If rows IsNot Nothing Then
         For Each row In rows
             Dim cells As HtmlNodeCollection = row.SelectNodes(".//td")
             If cells IsNot Nothing Then
@@ -122,6 +122,7 @@ Partial Public Class frm138_SalaryTDSComputation
                 dt.Rows.Add(dr)
             End If
         Next
+        End If
 
         sprErrorFile_Sheet1.RowCount = dt.Rows.Count
         sprErrorFile_Sheet1.DataSource = dt
@@ -147,9 +148,11 @@ Partial Public Class frm138_SalaryTDSComputation
 
         Dim strTextFileName As String
 
-        ' Every "fvu" in the path becomes "txt", matched case-sensitively, so "C:\out\a.fvu" is
-        ' read as "C:\out\a.txt". An empty output path stays empty and skips the check.
-        strTextFileName = Replace(strOutFilePath, "fvu", "txt")
+        ' Every "fvu" in the output file name becomes "txt", matched case-sensitively; folder names
+        ' are left as they are, so "C:\out\a.fvu" is read as "C:\out\a.txt". An empty output path
+        ' stays empty and skips the check.
+        strTextFileName = strOutFilePath
+        If strTextFileName <> "" Then strTextFileName = Path.Combine(Path.GetDirectoryName(strTextFileName), Replace(Path.GetFileName(strTextFileName), "fvu", "txt"))
         If (strTextFileName <> "" And sprErrorFile_Sheet1.NonEmptyRowCount > 0) Then
 
             srInputFile = System.IO.File.OpenText(strTextFileName)
@@ -264,10 +267,10 @@ Partial Public Class frm138_SalaryTDSComputation
 
     Private Sub cboFVUError_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboFVUError.SelectedIndexChanged
         Dim i As Short
-        ' Index 0 shows only rows whose column 32 holds "Y". Index 1 shows every row.
+        ' Index 0 shows only rows whose column 33 holds "Y". Index 1 shows every row.
         If cboFVUError.SelectedIndex = 0 Then
             For i = 0 To sprTransDetails_Sheet1.NonEmptyRowCount - 1
-                If sprTransDetails_Sheet1.Cells(i, 32).Text = "Y" Then
+                If sprTransDetails_Sheet1.Cells(i, 33).Text = "Y" Then
                     sprTransDetails_Sheet1.Rows(i).Visible = True
                 Else
                     sprTransDetails_Sheet1.Rows(i).Visible = False
