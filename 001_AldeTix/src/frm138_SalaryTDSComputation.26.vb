@@ -160,8 +160,12 @@ Partial Public Class frm138_SalaryTDSComputation
             Loop
             rDataMysql.Close()
         End If
-        ' The trailing blank row is not counted, so the list gets one number per loaded receipt.
-        ' For example, 3 receipts add the items "1", "2" and "3".
+        ' The list is rebuilt: "All" and "NotPrepared" keep indexes 0 and 1, then one number per
+        ' loaded receipt (the trailing blank row is not counted). For example, 3 receipts give
+        ' All, NotPrepared, "1", "2" and "3".
+        cboChallanID.Items.Clear()
+        cboChallanID.Items.Add("All")
+        cboChallanID.Items.Add("NotPrepared")
         For i = 0 To sprChallan_Sheet1.NonEmptyRowCount - 1
             cboChallanID.Items.Add((i + 1).ToString)
         Next
