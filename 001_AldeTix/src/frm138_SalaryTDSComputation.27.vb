@@ -215,6 +215,7 @@ L1:
         Table = Connect.GetTable(sqlStr)
         Dim row As DataRow
         Dim intCount As Long
+        Try
         Do Until objReader.EndOfStream
             TextLine = objReader.ReadLine()
             ' The first four lines are header lines and are skipped. Blank lines are skipped too,
@@ -259,6 +260,9 @@ L1:
             End If
             intCount = intCount + 1
         Loop
+        Finally
+            objReader.Close()
+        End Try
         Connect.UpdateDataSet(sqlStr, Table)
         lblStatus.Text = "Imported TCS Record :" & (Table.Rows.Count).ToString
         MsgBox("Imported Successfully. Press F6 to refresh the Transactions", , "Result")
@@ -439,7 +443,10 @@ L1:
                 End If
             End If
         Catch ex As Exception
+            Cursor = Cursors.Default
             System.Windows.Forms.MessageBox.Show(ex.Message)
+        Finally
+            Cursor = Cursors.Default
         End Try
     End Sub
 
