@@ -34,7 +34,8 @@ Partial Public Class frm138_SalaryTDSComputation
             ' With a TAN, characters 3 to 5 are used, so a TAN "ABCD12345E" gives "CD1".
             strCollectorTAN = UCase(Mid(frmAssesseeIndex.txtTAN.Text, 3, 3))
         End If
-        ' From here on, runtime errors are skipped and execution continues with the next line.
+        ' From here on, runtime errors are skipped and execution continues with the next line,
+        ' except while opening the output file.
         On Error Resume Next
         Dim sfd As New SaveFileDialog
 
@@ -65,19 +66,19 @@ Partial Public Class frm138_SalaryTDSComputation
         strInFilePath = strToken
         strErrorDirPath = Mid(strToken, 1, Len(strToken) - Len(strFilename))
         strOutFilePath = Mid(strToken, 1, Len(strToken) - Len(strFilename))
-        ' The output folder is the chosen path minus the default name and its 4-character ".txt".
-        ' For example, "D:\Returns\SRT138Q1C.txt" gives "D:\Returns\". This only holds when the
-        ' user keeps the default file name.
-        strOutDirPath = Mid(strToken, 1, Len(strToken) - Len(Microsoft.VisualBasic.Left(strCollectorTAN, 3) & strFormNo) - 4)
+        ' The output folder is the chosen path minus its file name.
+        ' For example, "D:\Returns\SRT138Q1C.txt" gives "D:\Returns\".
+        strOutDirPath = Mid(strToken, 1, Len(strToken) - Len(System.IO.Path.GetFileName(strToken)))
 
         str27APath = strOutDirPath
 
-        ' Removing the default file name from the path leaves the folder where challan PDFs are
-        ' copied.
-        strCopyChallanPath = Replace(strOutFilePath, Microsoft.VisualBasic.Left(strCollectorTAN, 3) & strFormNo & ".txt", "") 'copy challan pdf path
+        ' Challan files are copied to the output folder.
+        strCopyChallanPath = strOutDirPath 'copy challan pdf path
 
         ' File number 2 stays open for output after this function returns. Later writes to the
-        ' return go through it.
+        ' return go through it. A file 2 left open by an earlier run is closed first.
+        FileClose(2)
+        On Error GoTo cancel_error
         FileOpen(2, strFilePath, OpenMode.Output)
 
         On Error Resume Next
@@ -193,13 +194,11 @@ cancel_error:
                 Exit Sub
             End If
 
-            ' Unlike the checks above, this one does not stop generation. It shows the message and
-            ' continues.
             If (cboDeductorType.Text = "Central Government" Or cboDeductorType.Text = "State Government") And Trim(txtAIN.Text) = "" Then
                 MsgBox("In Case of Central or State Government Deductor AIN Code of PAO/TO/CDDO is required. Please give the AIN", MsgBoxStyle.Information)
                 ShowDeductorInfo()
                 txtAIN.Focus()
-                lngCountRows = lngCountRows + 1
+                Exit Sub
             End If
         End If
 
@@ -400,7 +399,10 @@ cancel_error:
                     Dim ofdConsolidateFilePath As New OpenFileDialog
                     ofdConsolidateFilePath.Filter = "TDS Consolidated Files (*.tds)| *.tds"
                     ofdConsolidateFilePath.FilterIndex = 1
-                    ofdConsolidateFilePath.ShowDialog()
+                    If ofdConsolidateFilePath.ShowDialog() <> Windows.Forms.DialogResult.OK Then
+                        FileClose(2)
+                        Exit Sub
+                    End If
 
                     'Copy into the shared folder
                     dirTDSConsolidatedFiles = strSharedFolderPath & "\TDS Consolidate File"
@@ -418,13 +420,17 @@ cancel_error:
                     ' This copy does not overwrite, so it throws if a file with the target name
                     ' already exists.
                     System.IO.File.Copy(ofdConsolidateFilePath.FileName, strConsolidateFilePath)
+                    strConsolidateFilePath24Q = strConsolidateFilePath
                 End If
             Else
                 MsgBox("Please browse the Consolidate File from which you have prepared the Revised TDS Return", MsgBoxStyle.OkOnly)
                 Dim ofdConsolidateFilePath As New OpenFileDialog
                 ofdConsolidateFilePath.Filter = "TDS Consolidated Files (*.tds)| *.tds"
                 ofdConsolidateFilePath.FilterIndex = 1
-                ofdConsolidateFilePath.ShowDialog()
+                If ofdConsolidateFilePath.ShowDialog() <> Windows.Forms.DialogResult.OK Then
+                    FileClose(2)
+                    Exit Sub
+                End If
 
                 'Copy into the shared folder
                 dirTDSConsolidatedFiles = strSharedFolderPath & "\TDS Consolidate File"
