@@ -35,11 +35,11 @@ Partial Public Class frm138_SalaryTDSComputation
             If cboDeductorType.Text = "Central Government" Or cboDeductorType.Text = "State Government" Then
                 Dim blnNeedCastReading As Boolean = False
                 For iLoop = 0 To sprChallan_Sheet1.NonEmptyRowCount - 1
-                    If sprChallan_Sheet1.Cells(iLoop, 9).Text.Trim() = "" Then
+                    If sprChallan_Sheet1.Cells(iLoop, 11).Text.Trim() = "" Then
                         blnNeedCastReading = True
                         Exit For
                     Else
-                        If sprChallan_Sheet1.Cells(iLoop, 9).Text.Substring(0, 1) = "C" Then
+                        If sprChallan_Sheet1.Cells(iLoop, 11).Text.Substring(0, 1) = "C" Then
                             blnNeedCastReading = True
                             Exit For
                         End If
@@ -161,7 +161,7 @@ Partial Public Class frm138_SalaryTDSComputation
                 Else
                     strTAb = "`TDS_AnnualSalaryTDSTransactionNew_" & GalreRen_TDS.strTaxYear & "`"
                 End If
-                strSQL = "Select Count(ID) as SalCount ,Sum(GrossTotalIncome) as GrossIncome From " & strTAb & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType ='" & cboReturnType.Text & "' and Section94P not in ('S94P','O94P') or Section94P is null"
+                strSQL = "Select Count(ID) as SalCount ,Sum(GrossTotalIncome) as GrossIncome From " & strTAb & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType ='" & cboReturnType.Text & "' and (Section94P not in ('S94P','O94P') or Section94P is null)"
                 Dim drSalary As SqlClient.SqlDataReader
                 Dim drSalaryMYSQL As MySql.Data.MySqlClient.MySqlDataReader
                 If blnIsMySql = False Then
@@ -287,7 +287,7 @@ Partial Public Class frm138_SalaryTDSComputation
             CheckDatabaseConnection()
             For a = 0 To sprChallan_Sheet1.NonEmptyRowCount - 1
                 Dim lnTagedChallanID As Long = Val(sprChallan_Sheet1.Cells(a, 1).Value)
-                strSQL = "Select Count(*) as TDSRowCount From " & strChallanTable & "  Where AssesseeNo = " & lblAssesseeNo.Text & " And TagedChallanID = " & lnTagedChallanID & "" 'Taged ChallanID Count is Number of Tan Number Based on Bank No & PAN
+                strSQL = "Select Count(*) as TDSRowCount From " & strChallanTable & "  Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & Replace(cboReturnType.Text, "'", "''") & "' And TagedChallanID = " & lnTagedChallanID & "" 'Taged ChallanID Count is Number of Tan Number Based on Bank No & PAN
                 Dim PANCount As Long
                 Dim dr As SqlClient.SqlDataReader
                 Dim drm As MySql.Data.MySqlClient.MySqlDataReader
@@ -351,6 +351,8 @@ Partial Public Class frm138_SalaryTDSComputation
 
                 If sprChallan_Sheet1.Cells(a, 13).Text.Trim <> "" Then
                     strFHBHRecord = strFHBHRecord & sprChallan_Sheet1.Cells(a, 13).Text & "^"
+                Else
+                    strFHBHRecord = strFHBHRecord & "^"
                 End If
 
                 strFHBHRecord = strFHBHRecord & "^"
@@ -409,6 +411,11 @@ Partial Public Class frm138_SalaryTDSComputation
                         strFHBHRecord = ""
                         strFHBHRecord = strFHBHRecord & lnLineNumber & "^"
                         strFHBHRecord = strFHBHRecord & "DD" & "^" & "1" & "^" & R & "^" & (a + 1) & "^O^"
+                        If IIf(IsDBNull(dr("EmpRefNo")) = True, "", dr("EmpRefNo")).ToString <> "" Then
+                            strFHBHRecord = strFHBHRecord & Format(Val(IIf(IsDBNull(dr("EmpRefNo")) = True, "", dr("EmpRefNo"))), "000000000") & "^"
+                        Else
+                            strFHBHRecord = strFHBHRecord + IIf(IsDBNull(dr("EmpRefNo")) = True, "", dr("EmpRefNo")) + "^"
+                        End If
                         strFHBHRecord = strFHBHRecord & "^"
                         strFHBHRecord = strFHBHRecord & Trim(IIf(IsDBNull(dr("PAN")) = True, "", dr("PAN"))) & "^"
                         strFHBHRecord = strFHBHRecord & Trim(IIf(IsDBNull(dr("EmployeeName")) = True, "", dr("EmployeeName"))) & "^"
