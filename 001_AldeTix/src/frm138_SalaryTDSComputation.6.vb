@@ -26,20 +26,21 @@ Partial Public Class frm138_SalaryTDSComputation
 
             strCINFileName = .FileName
             strCINFilePath = strCINFileName
+            ' A cancelled dialog leaves the name empty: nothing is copied.
+            If strCINFilePath = "" Then Exit Sub
 
         End With
 
-        On Error Resume Next
+        On Error GoTo errH
         Dim strNSDLCertPath As String
         Dim F As Object = CreateObject("Scripting.FileSystemObject")
         ' The chosen challan file is copied to strCopyChallanPath before the certificate is placed
         ' next to the source file. Doubled backslashes in the target are collapsed first.
         F.CopyFile(strCINFilePath, Replace(strCopyChallanPath, "\\", "\"))
 
-        ' Strips the last 20 characters of the chosen path. A 35-character path keeps its first
-        ' 15, so the certificate folder is right only when the file name is exactly 20 characters
-        ' long.
-        strNSDLCertPath = Strings.Left(strCINFilePath, Len(strCINFilePath) - 20)
+        ' Takes the folder of the chosen path, ending with a path separator, whatever the length
+        ' of the file name.
+        strNSDLCertPath = GetDirectoryName(strCINFilePath) & "\"
 
         CopyNSDLCertificate(strNSDLCertPath)
 L0:
@@ -47,13 +48,14 @@ L0:
 
 errH:
         MsgBox("frm138_SalaryTDSComputation- ImportChallanFile :" & Err.Description)
-        Resume L0
+        ' A failed copy is reported, and the certificate is still placed.
+        Resume Next
 
     End Sub
 
     Private Sub CopyNSDLCertificate(ByVal strOutFilePath As String)
 
-        On Error Resume Next
+        On Error GoTo errH
         ' This parameter shadows the form field of the same name, so changing it here leaves the
         ' field unchanged. The argument must end with a path separator because the file name is
         ' appended directly.
@@ -63,6 +65,12 @@ errH:
         ' path.
         If File.Exists(strOutFilePath & "e-mudhra.cer") Then My.Computer.FileSystem.DeleteFile(strOutFilePath & "e-mudhra.cer")
         File.Copy(System.Windows.Forms.Application.StartupPath & "\FVU Current26\e-mudhra.cer", strOutFilePath & "e-mudhra.cer", True)
+L0:
+        Exit Sub
+
+errH:
+        MsgBox("frm138_SalaryTDSComputation- CopyNSDLCertificate :" & Err.Description)
+        Resume L0
 
     End Sub
 
