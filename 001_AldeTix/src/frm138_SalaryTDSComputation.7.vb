@@ -4,6 +4,7 @@ Partial Public Class frm138_SalaryTDSComputation
 
   '========================================================== Salary Payment =====================================================================================
   Private Sub LoadDeductorInfo()
+    On Error GoTo Err1
     Call CheckDatabaseConnection()
     Call CheckTDSComputationDeductorInfoTable()
 
@@ -174,7 +175,9 @@ Exit1:
     End If
 
     Exit Sub
+Err1:
     MsgBox("Error at frm138_SalaryTDSComputation : LoadDeductorInfo " & vbCrLf & Err.Description, vbInformation)
+    On Error Resume Next
     Resume Exit1
   End Sub
 
