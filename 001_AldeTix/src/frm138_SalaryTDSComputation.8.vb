@@ -372,9 +372,9 @@ ErrorHandler:
             strTab = strTabName
         End If
         If blnIsMySql = False Then
-            strTab = "TDSForm138_SalaryTDSTransaction_" & strTaxYear & ""        '26.2
+            If strTabName = "" Then strTab = "TDSForm138_SalaryTDSTransaction_" & strTaxYear & ""        '26.2
         Else
-            strTab = "TDSForm138_SalaryTDSTransaction_" & strTaxYear & "" '26.2
+            If strTabName = "" Then strTab = "TDSForm138_SalaryTDSTransaction_" & strTaxYear & "" '26.2
         End If
         On Error GoTo ErrorHandler
         If blnIsMySql = False Then
