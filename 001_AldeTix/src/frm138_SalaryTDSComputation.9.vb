@@ -303,9 +303,9 @@ Partial Public Class frm138_SalaryTDSComputation
             strCIN = sprChallan_Sheet1.Cells(intCounter, 11).Text
             strBSR = sprChallan_Sheet1.Cells(intCounter, 12).Text
             strChallanSrNo = sprChallan_Sheet1.Cells(intCounter, 13).Text
-            ' CDate throws if the date cell in column 14 is not a date. The ddMMyyyy text is what
+            ' A date cell in column 14 that is not a date gives "". The ddMMyyyy text is what
             ' CheckChallan receives.
-            strDate = CDate(sprChallan_Sheet1.Cells(intCounter, 14).Text).ToString("ddMMyyyy")
+            strDate = If(IsDate(sprChallan_Sheet1.Cells(intCounter, 14).Text), CDate(sprChallan_Sheet1.Cells(intCounter, 14).Text).ToString("ddMMyyyy"), "")
             strTrans = sprChallan_Sheet1.Cells(intCounter, 2).Text
             ' Only rows whose CIN starts with "C" are checked; other rows keep their mark and
             ' colour.
@@ -415,9 +415,9 @@ Partial Public Class frm138_SalaryTDSComputation
                     If sprChallan_Sheet1.Cells(intCounter, 2).Text <> "" Then
                         If IsDate(sprChallan_Sheet1.Cells(intCounter, 14).Text) Then
 
-                            d3 = CDate(CDate(sprChallan_Sheet1.Cells(intCounter, 14).Text).ToString("dd/MM/yyyy"))
+                            d3 = CDate(sprChallan_Sheet1.Cells(intCounter, 14).Text)
                             If T = 1 Then
-                                d1 = CDate(d2.AddYears(-1).ToString("dd/MM/yyyy"))
+                                d1 = d2.AddYears(-1)
                             End If
                             If d3 > d2 Then
                                 d2 = d3
@@ -431,9 +431,9 @@ Partial Public Class frm138_SalaryTDSComputation
                 Else
                     If IsDate(sprChallan_Sheet1.Cells(intCounter, 14).Text) Then
 
-                        d3 = CDate(CDate(sprChallan_Sheet1.Cells(intCounter, 14).Text).ToString("dd/MM/yyyy"))
+                        d3 = CDate(sprChallan_Sheet1.Cells(intCounter, 14).Text)
                         If T = 1 Then
-                            d1 = CDate(d2.AddYears(-1).ToString("dd/MM/yyyy"))
+                            d1 = d2.AddYears(-1)
                         End If
                         ' d2 starts as today and only moves later, so the to-date is today or the
                         ' latest future challan date.
