@@ -304,7 +304,7 @@ Partial Public Class frm140_NonSalaryTDS
                             Else
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     If TaxPro_TDS.blnIsMySql = False Then
-                                        strQuery = "Select " & strFields & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & cboSection.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                        strQuery = "Select " & strFields & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & MapSection(cboSection.Text) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
                                         strQuery = "Select " & strFields & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & MapSection(cboSection.Text) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     End If
@@ -817,7 +817,7 @@ Partial Public Class frm140_NonSalaryTDS
                                 If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If TaxPro_TDS.blnIsMySql = False Then
-                                            strQuery = "Select " & strFields & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & cboSection.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            strQuery = "Select " & strFields & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & MapSection(cboSection.Text) & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strQuery = "Select " & strFields & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & MapSection(cboSection.Text) & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
@@ -970,8 +970,8 @@ Partial Public Class frm140_NonSalaryTDS
             End If
         End If
         If blnPeriod = True Then
-            If TaxPro_TDS.blnIsMySql = False Then
-                If IsDate(mskPeriodFrom.Text) And IsDate(mskPeriodTo.Text) Then
+            If IsDate(mskPeriodFrom.Text) And IsDate(mskPeriodTo.Text) Then
+                If TaxPro_TDS.blnIsMySql = False Then
                     strQuery = strQuery & " And Convert(smalldatetime,PaymentDate,103)>= Convert(smalldatetime,'" & mskPeriodFrom.Text & "',103)  And Convert(smalldatetime,PaymentDate,103) <=Convert(smalldatetime,'" & mskPeriodTo.Text & "',103)"
                 Else
                     strQuery = strQuery & " And str_to_date(PaymentDate,'%d/%m/%YYYY')>= str_to_date('" & mskPeriodFrom.Text & "','%d/%m/%YYYY')  And str_to_date(PaymentDate,'%d/%m/%YYYY') <=str_to_date('" & mskPeriodTo.Text & "','%d/%m/%YYYY')"
