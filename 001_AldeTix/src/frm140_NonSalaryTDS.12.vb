@@ -430,6 +430,8 @@ Partial Public Class frm140_NonSalaryTDS
                 strSQL = "Select * From " & strChallanTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And FY = '" & Replace(lblFY.Text, "'", "''") & "' And Quarter ='" & Replace(cboQuarter.Text, "'", "''") & "'And ReturnType ='" & Replace(cboReturnType.Text, "'", "''") & "' And FormType='140'"
             End If
             ' i starts again at 0, so the rows are written from the top of the sheet.
+            sprChallan_Sheet1.RowCount = 0
+            sprChallan_Sheet1.RowCount = 20
             i = 0
             ' This has the same growth, colouring and column layout as the Original path. Keep all
             ' six reader loops in step when you change a column.
