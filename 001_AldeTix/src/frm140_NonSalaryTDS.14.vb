@@ -67,13 +67,14 @@ Partial Public Class frm140_NonSalaryTDS
             strTempFilePath = objOpenFileDialog.FileName
             objStreamReader = File.OpenText(objOpenFileDialog.FileName)
         End If
+        Try
         If MsgBox("This will clear Challan Details and TDS Transaction for the Selected Criterion from the Database." & vbCrLf & "Do you want to continue?", MsgBoxStyle.YesNo + MsgBoxStyle.Information, "TaxPro Forms") = vbNo Then
             Exit Sub
         End If
 
-        ' The file type is taken from the dialog's file name. When the stored consolidated file is
-        ' accepted without opening the dialog, FileName is empty and the type is set to Text.
-        If objOpenFileDialog.FileName.EndsWith(".tds") = True Then
+        ' The file type is taken from the path of the file being read. The stored consolidated file,
+        ' accepted without opening the dialog, is typed the same way.
+        If strTempFilePath.EndsWith(".tds") = True Then
             strTypeOfFile = "Consolidate"
         Else
             strTypeOfFile = "Text"
@@ -243,6 +244,9 @@ Skip:
         AddDeducteeToDeducteeMaster()
         lblStatus.Text = "File Imported Successfully"
         strConsolidateFilePath26Q = strTempFilePath1
+        Finally
+            objStreamReader.Close()
+        End Try
     End Sub
     ''' <summary>
     ''' Builds one deductee row from a DD record and adds it to dtTDS without saving it.
