@@ -10,8 +10,8 @@ Partial Public Class frm140_NonSalaryTDS
     ''' <summary>
     ''' Fills the deductor and responsible-person fields from one batch header record already split
     ''' into fields, so every index here is a fixed field position. Any error before the On Error
-    ''' Resume Next jumps to the exit label and ends the load at that field, with earlier fields
-    ''' already filled.
+    ''' Resume Next jumps to the error label, shows the error and ends the load at that field, with
+    ''' earlier fields already filled.
     ''' </summary>
     Private Sub ReadBatchHeader(ByVal FVUFields() As String)
         On Error GoTo Err_ReadBatchHeader
@@ -81,12 +81,11 @@ Partial Public Class frm140_NonSalaryTDS
         Me.txtPRPAN.Text = FVUFields(58)
         Me.txtAIN.Text = FVUFields(67)
         Me.txtPreviousAckNo.Text = FVUFields(8)
-
-Err_ReadBatchHeader:
         Exit Sub
 
+Err_ReadBatchHeader:
         MsgBox("Error at frm140_NonSalaryTDS - ReadBatchHeader" & vbCrLf & Err.Description)
-        Resume Err_ReadBatchHeader
+        Exit Sub
 
     End Sub
 
@@ -301,10 +300,12 @@ Err_ReadBatchHeader:
                             End If
                         End If
 
-                        If strTempID = "" Then
-                            strTempID = sprTransDetails_Sheet1.Cells(i, 0).Text
-                        Else
-                            strTempID = strTempID & ", " & sprTransDetails_Sheet1.Cells(i, 0).Text
+                        If Val(sprTransDetails_Sheet1.Cells(i, 18).Value) = 0 Then
+                            If strTempID = "" Then
+                                strTempID = sprTransDetails_Sheet1.Cells(i, 0).Text
+                            Else
+                                strTempID = strTempID & ", " & sprTransDetails_Sheet1.Cells(i, 0).Text
+                            End If
                         End If
 
                         If Val(sprTransDetails_Sheet1.Cells(i, 18).Value) = 0 Then
@@ -343,10 +344,12 @@ Err_ReadBatchHeader:
                                 strMajorHead = "021-NonCompany"
                             End If
                         End If
-                        If strTempID = "" Then
-                            strTempID = sprTransDetails_Sheet1.Cells(FilteredInRow(jj), 0).Text
-                        Else
-                            strTempID = strTempID & ", " & sprTransDetails_Sheet1.Cells(FilteredInRow(jj), 0).Text
+                        If Val(sprTransDetails_Sheet1.Cells(FilteredInRow(jj), 18).Value) = 0 Then
+                            If strTempID = "" Then
+                                strTempID = sprTransDetails_Sheet1.Cells(FilteredInRow(jj), 0).Text
+                            Else
+                                strTempID = strTempID & ", " & sprTransDetails_Sheet1.Cells(FilteredInRow(jj), 0).Text
+                            End If
                         End If
 
                         If Val(sprTransDetails_Sheet1.Cells(FilteredInRow(jj), 18).Value) = 0 Then
