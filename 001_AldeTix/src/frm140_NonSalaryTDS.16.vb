@@ -59,14 +59,14 @@ Partial Public Class frm140_NonSalaryTDS
         If objRowList Is Nothing Then
             ' A value above 0 in column 18 means the row is already tagged to a challan. This only
             ' decides whether to show the warning below.
-            For iNonEmptyRowCount = 1 To sprTransDetails_Sheet1.NonEmptyRowCount - 1
+            For iNonEmptyRowCount = 0 To sprTransDetails_Sheet1.NonEmptyRowCount - 1
                 If Val(sprTransDetails_Sheet1.Cells(iNonEmptyRowCount, 18).Value) > 0 Then
                     blnIsAtleastOneBookEntryDone = True
                     Exit For
                 End If
             Next iNonEmptyRowCount
         Else
-            For iNonEmptyRowCount = 1 To objRowList.Length - 1
+            For iNonEmptyRowCount = 0 To objRowList.Length - 1
                 If Val(sprTransDetails_Sheet1.Cells(objRowList(iNonEmptyRowCount), 18).Value) > 0 Then
                     blnIsAtleastOneBookEntryDone = True
                     Exit For
