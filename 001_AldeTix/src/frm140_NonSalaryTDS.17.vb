@@ -13,6 +13,10 @@ Partial Public Class frm140_NonSalaryTDS
         ' with whatever boxes were filled.
         On Error Resume Next
         'Preview Challans 
+        If Report.ReportToView IsNot Nothing Then
+            Report.ReportToView.Close()
+            Report.ReportToView.Dispose()
+        End If
         Report.ReportToView = Nothing
         ' The document must be loaded before Populate281 runs, because every SetCrText call writes
         ' into this loaded report.
@@ -66,7 +70,11 @@ Partial Public Class frm140_NonSalaryTDS
         ' example, flat "12", premise "Rose Court", road "", area "East End", city "Rivertown" and
         ' state "Westland" give "12, Rose Court, East End, Rivertown - Westland".
         Dim strAddress As String = txtFlatNo.Text
-        If strAddress <> "" Then strAddress = strAddress & ", " & txtPremise.Text Else strAddress = txtPremise.Text
+        If strAddress <> "" Then
+            If txtPremise.Text <> "" Then strAddress = strAddress & ", " & txtPremise.Text
+        Else
+            strAddress = txtPremise.Text
+        End If
 
         If strAddress <> "" Then
             If txtRoad.Text <> "" Then
@@ -301,8 +309,8 @@ Partial Public Class frm140_NonSalaryTDS
         Dim strSheet As String
 
         intBookNo = 0
-        ' Every non-empty row must hold a date in column 14 that CDate can parse. It is
-        ' reformatted as ddMMyyyy before the comparison.
+        ' A date in column 14 that CDate can parse is reformatted as ddMMyyyy before the
+        ' comparison. A blank or unparsable date gives an empty string.
         For intRow = 0 To sprChallan_Sheet1.NonEmptyRowCount - 1
             blnOK = False
 
@@ -311,7 +319,11 @@ Partial Public Class frm140_NonSalaryTDS
             strCINNo = sprChallan_Sheet1.Cells(intRow, 11).Text
             strBSRCode = sprChallan_Sheet1.Cells(intRow, 12).Text
             strDDNo = sprChallan_Sheet1.Cells(intRow, 13).Text
-            strdate = CDate(sprChallan_Sheet1.Cells(intRow, 14).Text).ToString("ddMMyyyy")
+            If IsDate(sprChallan_Sheet1.Cells(intRow, 14).Text) Then
+                strdate = CDate(sprChallan_Sheet1.Cells(intRow, 14).Text).ToString("ddMMyyyy")
+            Else
+                strdate = ""
+            End If
             strSheet = sprChallan_Sheet1.Cells(intRow, 2).Text
             ' Only rows whose column 11 starts with "C" are checked. Other rows keep their
             ' previous marker and colour.
