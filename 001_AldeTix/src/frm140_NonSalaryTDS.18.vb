@@ -87,7 +87,7 @@ Partial Public Class frm140_NonSalaryTDS
                 MsgBox("In Case of Central or State Government Deductor AIN Code of PAO/TO/CDDO is required. Please give the AIN", MsgBoxStyle.Information)
                 ShowDeductorInfo()
                 txtAIN.Focus()
-                lngRowCtr = lngRowCtr + 1
+                Exit Sub
             End If
 
         End If
@@ -193,7 +193,9 @@ Partial Public Class frm140_NonSalaryTDS
                     Dim dlgOpen As New OpenFileDialog()
                     dlgOpen.Filter = "TDS Consolidated Files (*.tds)| *.tds"
                     dlgOpen.FilterIndex = 1
-                    dlgOpen.ShowDialog()
+                    If dlgOpen.ShowDialog() <> DialogResult.OK Then
+                        Exit Sub
+                    End If
                     strExistingTDSFileName = GalreRen_TDS.strSharedFolderPath & "\TDS Consolidate File"
                     If Not Directory.Exists(strExistingTDSFileName) Then
                         Directory.CreateDirectory(strExistingTDSFileName)
@@ -207,6 +209,7 @@ Partial Public Class frm140_NonSalaryTDS
                     strExistingTDSFileName = strExistingTDSFileName & "\" & frmAssesseeIndex.txtTAN.Text & "_" & lblFY.Text.Substring(0, 4) & Strings.Right(lblFY.Text, 2) & "_26Q_" & cboQuarter.Text & ".tds"
 
                     File.Copy(dlgOpen.FileName, strExistingTDSFileName)
+                    strConsolidateFilePath26Q = strExistingTDSFileName
 
                 End If
             Else
@@ -214,7 +217,9 @@ Partial Public Class frm140_NonSalaryTDS
                 Dim dlgOpen As New OpenFileDialog()
                 dlgOpen.Filter = "TDS Consolidated Files (*.tds)| *.tds"
                 dlgOpen.FilterIndex = 1
-                dlgOpen.ShowDialog()
+                If dlgOpen.ShowDialog() <> DialogResult.OK Then
+                    Exit Sub
+                End If
                 strExistingTDSFileName = GalreRen_TDS.strSharedFolderPath & "\TDS Consolidate File"
                 If Not Directory.Exists(strExistingTDSFileName) Then
                     Directory.CreateDirectory(strExistingTDSFileName)
@@ -255,7 +260,7 @@ Partial Public Class frm140_NonSalaryTDS
         On Error Resume Next
         objFSO = CreateObject("Scripting.FileSystemObject")
         objFSO.CopyFile(strCINFilePath, Replace(strCopyChallanPath, "\\", "\"))
-        Target = Strings.Left(strCINFilePath, Len(strCINFilePath) - 20)
+        Target = Path.GetDirectoryName(strCINFilePath) & "\"
 
         CopyNSDLCertificate(Target) ''>> Kept b'coz Preparer may continue to use this version of TDS.<<
 
