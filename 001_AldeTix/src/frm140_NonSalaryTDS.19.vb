@@ -35,8 +35,9 @@ Partial Public Class frm140_NonSalaryTDS
             If Not OpenSaveDialog(txtDeductorName.Text, "140" & cboQuarter.Text, frmAssesseeIndex.txtTAN.Text) Then
                 Exit Sub
             End If
+            Try
             ' For Central or State Government deductors, the challan verification file is needed
-            ' only when at least one challan row has column 9 blank or starting with "C". Every
+            ' only when at least one challan row has column 11 blank or starting with "C". Every
             ' other deductor type always needs it.
             If cboDeductorType.Text = "Central Government" Or cboDeductorType.Text = "State Government" Then
                 Dim blnChallanCBExport As Boolean
@@ -46,11 +47,11 @@ Partial Public Class frm140_NonSalaryTDS
                     ' The blank test must come before Substring(0, 1), because Substring on an
                     ' empty string throws. Once the text is non-blank it has at least one
                     ' character.
-                    If sprChallan_Sheet1.Cells(lnloopCBChallan, 9).Text.Trim = "" Then
+                    If sprChallan_Sheet1.Cells(lnloopCBChallan, 11).Text.Trim = "" Then
                         blnChallanCBExport = True
                         Exit For
                     Else
-                        If sprChallan_Sheet1.Cells(lnloopCBChallan, 9).Text.Substring(0, 1) = "C" Then
+                        If sprChallan_Sheet1.Cells(lnloopCBChallan, 11).Text.Substring(0, 1) = "C" Then
                             blnChallanCBExport = True
                             Exit For
                         End If
@@ -318,7 +319,7 @@ Partial Public Class frm140_NonSalaryTDS
                 lnTagChallan = Val(sprChallan_Sheet1.Cells(lnLoop, 1).Value)
 
                 ' The count result fills the "records linked with challan" field of the CD record.
-                strGenChallanFile = "Select Count(*) as TDSRowCount From " & strReadChallanFile & "  Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And TagedChallanID = " & lnTagChallan & ""
+                strGenChallanFile = "Select Count(*) as TDSRowCount From " & strReadChallanFile & "  Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And ReturnType='" & Replace(cboReturnType.Text, "'", "''") & "' And TagedChallanID = " & lnTagChallan & ""
 
                 If Not blnIsMySql Then
                     Dim rdTdsRowCount As SqlDataReader
@@ -473,6 +474,7 @@ Partial Public Class frm140_NonSalaryTDS
                     Dim rdChallan As SqlDataReader
 
                     rdChallan = GetReader(strGenChallanFile)
+                    Try
 
                     ' Each matching transaction row becomes exactly one DD record.
                     Do While rdChallan.Read
@@ -623,12 +625,15 @@ Partial Public Class frm140_NonSalaryTDS
                         lnLineNumber = lnLineNumber + 1
                         lnRowCount = lnRowCount + 1
                     Loop
+                    Finally
                     ' The reader is closed before the next challan's count query runs.
                     rdChallan.Close()
+                    End Try
                 Else
                     Dim rdChallanMy As MySqlDataReader
 
                     rdChallanMy = GetReaderMysql(strGenChallanFile)
+                    Try
 
                     Do While rdChallanMy.Read
                         strMessage = ""
@@ -659,13 +664,15 @@ Partial Public Class frm140_NonSalaryTDS
                         strMessage = strMessage & "^^^"
                         'Section Under which payment made
                         If IIf(IsDBNull(rdChallanMy("ReturnSecCode")), "", rdChallanMy("ReturnSecCode")).ToString.Trim <> "" Then
-                            ' In this branch the section field takes the last three characters of
+                            ' In this branch the section field takes the last four characters of
                             ' ReturnSecCode.
-                            strMessage = strMessage & Microsoft.VisualBasic.Right(IIf(IsDBNull(rdChallanMy("ReturnSecCode")), "", rdChallanMy("ReturnSecCode")).ToString.Trim, 3) & "^"
+                            strMessage = strMessage & Microsoft.VisualBasic.Right(IIf(IsDBNull(rdChallanMy("ReturnSecCode")), "", rdChallanMy("ReturnSecCode")).ToString.Trim, 4) & "^"
                         Else
                             strMessage = strMessage & "^"
                         End If
-                        strMessage = strMessage & "^^^"
+                        strMessage = strMessage & "^^"
+                        'TDS Flag
+                        strMessage = strMessage & IIf(IsDBNull(rdChallanMy("TDSYesNo")), "", rdChallanMy("TDSYesNo")).ToString & "^"
                         'AMount Paid
                         If IsDate(IIf(IsDBNull(rdChallanMy("PaymentDate")), "", rdChallanMy("PaymentDate"))) Then
                             strMessage = strMessage & CDate(IIf(IsDBNull(rdChallanMy("PaymentDate")), "", rdChallanMy("PaymentDate"))).ToString("ddMMyyyy") & "^"
@@ -676,15 +683,20 @@ Partial Public Class frm140_NonSalaryTDS
                         'Service Tax
                         strMessage = strMessage & "^"
                         'Higher deduction on non filer / Non deduction arising from Sec 206AB
-                        If rdChallanMy("SectionCode").ToString.StartsWith("1064") Then
+                        If IIf(IsDBNull(rdChallanMy("TDSSection")), "", rdChallanMy("TDSSection")).ToString.StartsWith("1065") Then
                             If Val(IIf(IsDBNull(rdChallanMy("AmtSec194N")), 0, rdChallanMy("AmtSec194N"))) > 0 Then
                                 strMessage = strMessage & Format(Val(rdChallanMy("AmtSec194N").ToString), "0.00").ToString & "^"
+                                strMessage = strMessage & "^"
                             Else
                                 strMessage = strMessage & "0.00^"
+                                strMessage = strMessage & "^"
                             End If
+                        ElseIf IIf(IsDBNull(rdChallanMy("TDSSection")), "", rdChallanMy("TDSSection")).ToString.StartsWith("1064") Then
                             If Val(IIf(IsDBNull(rdChallanMy("AmtSec194NF20L")), 0, rdChallanMy("AmtSec194NF20L"))) > 0 Then
+                                strMessage = strMessage & "^"
                                 strMessage = strMessage & Format(Val(rdChallanMy("AmtSec194NF20L").ToString), "0.00").ToString & "^"
                             Else
+                                strMessage = strMessage & "^"
                                 strMessage = strMessage & "0.00^"
                             End If
                         Else
@@ -745,11 +757,17 @@ Partial Public Class frm140_NonSalaryTDS
                         lnLineNumber = lnLineNumber + 1
                         lnRowCount = lnRowCount + 1
                     Loop
+                    Finally
                     rdChallanMy.Close()
+                    End Try
                 End If
             Next
             ' All FH, BH, CD and DD records are written by this point.
             FileClose(2)
+            Catch
+                FileClose(2)
+                Throw
+            End Try
 
             MsgBox(("e-TDS text File has been created successfully " & vbCrLf & " Please confirm FVU File with the same name that is .FVU File created on same path where you have saved the file." & vbCrLf & "If FVU File is created successfully you can submitt this file with CD along with the hard copy of Form No. 27A to NSDL"), MsgBoxStyle.Information)
 
