@@ -28,7 +28,7 @@ Partial Public Class frm140_NonSalaryTDS
             StrFileName = UCase(Microsoft.VisualBasic.Mid(frmAssesseeIndex.txtTAN.Text, 3, 3))
         End If
         strMessage = ""
-        On Error Resume Next
+        On Error GoTo ErrExit
         Dim svDialog = New SaveFileDialog()
         svDialog.Filter = "Text Files (*.txt)|*.txt"
         svDialog.FilterIndex = 1
@@ -50,15 +50,12 @@ Partial Public Class frm140_NonSalaryTDS
             strErrorDirPath = Microsoft.VisualBasic.Mid(FilePath, 1, Microsoft.VisualBasic.Len(FilePath) - Microsoft.VisualBasic.Len(InFileName))
             strOutFilePath = Microsoft.VisualBasic.Mid(FilePath, 1, Microsoft.VisualBasic.Len(FilePath) - Microsoft.VisualBasic.Len(InFileName))
 
-            ' Cuts the default name plus the four characters of ".txt" from the end, so this is
-            ' the folder only when the chosen file keeps the default name length. For example,
-            ' "D:\Returns\ABC140.txt" with prefix "ABC140" loses 10 characters and leaves
-            ' "D:\Returns\".
-            strOutDirPath = Microsoft.VisualBasic.Mid(FilePath, 1, Microsoft.VisualBasic.Len(FilePath) - Microsoft.VisualBasic.Len(Microsoft.VisualBasic.Left(StrFileName, 3) & strFormNo) - 4)
+            ' Keeps everything up to and including the last backslash, so this is the folder of
+            ' the chosen file. For example, "D:\Returns\ABC140.txt" leaves "D:\Returns\".
+            strOutDirPath = Microsoft.VisualBasic.Left(FilePath, InStrRev(FilePath, "\"))
             str27APath = strOutDirPath
-            ' Strips the default file name from the full path. The result is the folder only when
-            ' the user kept the default name.
-            strCopyChallanPath = Replace(strOutFilePath, Microsoft.VisualBasic.Left(StrFileName, 3) & strFormNo & ".txt", "")
+            ' The challan copy goes to the folder of the chosen file.
+            strCopyChallanPath = strOutDirPath
             ' Creates or truncates the chosen file. File number 2 is still open when this function
             ' returns.
             FileOpen(2, strMessage, OpenMode.Output)
@@ -411,6 +408,7 @@ ErrExit:
                         End If
                     End If
                 End While
+                f1.Close()
 
                 ' Writes the new and updated master rows back using the query that loaded them.
                 UpdateDataSet(strSQL, ds)
@@ -423,6 +421,7 @@ ErrExit:
                     strList = strList + f1.ReadLine
                     Application.DoEvents()
                 End While
+                f1.Close()
             End If
 
             lblStatus.Text = ""
@@ -439,6 +438,12 @@ ErrExit:
             Else
                 MsgBox("Invalid PANs are found in your TDS Annexure" & vbCrLf & "Use the PAN Flag Filter to know Invalid PAN Entries", vbCritical)
             End If
+        Else
+            If strList <> "" Then
+                UpdatePANFlag(strList)
+                LoadAllTransaction(False)
+            End If
+            GoTo ErrExit
         End If
         lblStatus.Text = "PAN Verification Completed"
         Me.Cursor = Cursors.Default
