@@ -10,9 +10,9 @@ Partial Public Class frm140_NonSalaryTDS
 
 #Region "Download Form using IE"
     Private Sub DownLoadCINFileIE()
-        ' With Resume Next, a missing page element or a failed navigation does not stop the
-        ' method; each later step still runs against whatever page is loaded.
-        On Error Resume Next
+        ' A missing page element or a failed navigation stops the method, and the error is
+        ' shown to the user through MyErrorHandler.
+        On Error GoTo MyErrorHandler
         WebBrowser1 = New SHDocVw.InternetExplorer
 
         WebBrowser1.Left = 0
@@ -61,7 +61,7 @@ Partial Public Class frm140_NonSalaryTDS
                 If sprChallan_Sheet1.Cells(iRow, 2).Text = "" Then
                 Else
                     If IsDate(sprChallan_Sheet1.Cells(iRow, 14).Text) Then
-                        mChallanDate = CDate(sprChallan_Sheet1.Cells(iRow, 14).Text).ToString("dd/MM/yyyy")
+                        mChallanDate = CDate(sprChallan_Sheet1.Cells(iRow, 14).Text)
                         If iNotValidDateCount = 1 Then
                             mLatestDt = mChallanDate
                             mEarliestDt = mChallanDate
@@ -77,7 +77,7 @@ Partial Public Class frm140_NonSalaryTDS
                 End If
             Else
                 If IsDate(sprChallan_Sheet1.Cells(iRow, 14).Text) Then
-                    mChallanDate = CDate(sprChallan_Sheet1.Cells(iRow, 14).Text).ToString("dd/MM/yyyy")
+                    mChallanDate = CDate(sprChallan_Sheet1.Cells(iRow, 14).Text)
                     If iNotValidDateCount = 1 Then
                         mLatestDt = mChallanDate
                         mEarliestDt = mChallanDate
