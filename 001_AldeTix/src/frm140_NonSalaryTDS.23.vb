@@ -29,7 +29,7 @@ Partial Public Class frm140_NonSalaryTDS
         ' can be passed back to UpdateDataSet.
         strSQL = "Select ID,NatureOfPayment,ReturnSecCode From " & strTableName & " Where " & _
                 "AssesseeNo=" & Val(Me.lblAssesseeNo.Text) & " And " & _
-                "ReturnSecCode IN('194A','194B','194BB','194C','194D','194EE','194F','194G','194H','194I','194I(a)','194I(b)','194J','194J(a)','194J(b)','194LA','194LBA','194DA','192A','194LBB')"
+                "ReturnSecCode IN('194A','194B','194BB','194C','194D','194EE','194F','194G','194H','194I','194I(a)','194I(b)','194J','194J(a)','194J(b)','194LA','194LBA','194DA','192A','194LBB','194LBC','194IC','194N','194K','194R','194S','194T')"
         dtTranDataSet = Connect.GetTable(strSQL)
         If dtTranDataSet.Rows.Count > 0 Then
             Dim intDS As Integer
@@ -171,12 +171,14 @@ Partial Public Class frm140_NonSalaryTDS
                     ' Looks up the master by exact section text. TDSSection is given the return
                     ' code rather than the imported section.
                     Dim drResult As cls26QSecMasterCorporateModel = lstSecMaster.FirstOrDefault(Function(x) x.TDSSection = strImportSection)
+                    If drResult IsNot Nothing Then
                     Dim strSecCode As String = drResult.TDSSection
                     Dim strNatureOfPayment As String = drResult.NatureOfPayment
                     Dim strReturnSecCode As String = drResult.ReturnSecCode
                     drTranRow("TDSSection") = strReturnSecCode
                     drTranRow("NatureOfPayment") = strNatureOfPayment
                     drTranRow("ReturnSecCode") = strReturnSecCode
+                    End If
                 End If
                 ' A blank reason cell stores column 9 as the computed Rate. Any reason stores it
                 ' as ManualRate instead, and the other field is left blank.
@@ -288,6 +290,7 @@ Partial Public Class frm140_NonSalaryTDS
         End Select
         strTAGImportFullPathName = OpenFileDialog.FileName
         filNum = File.OpenText(OpenFileDialog.FileName)
+        Try
         Dim dtTranDataSet As New DataTable
         Call CheckDatabaseConnection()
         Call CheckTDSNonSalaryTDSTransactionTable("")
@@ -328,7 +331,7 @@ Partial Public Class frm140_NonSalaryTDS
                 ' Double quotes are stripped only from the name, PAN and section fields.
                 drTranRow("DeducteeName") = strSplitLine(2).ToString.Trim(""""c)
                 drTranRow("PAN") = strSplitLine(3).ToString.Trim(""""c)
-                strPan = strSplitLine(3).ToString
+                strPan = strSplitLine(3).ToString.Trim(""""c)
                 ' IsDate and CDate parse using the current culture. Unparseable dates are stored
                 ' as empty strings, and parsed ones are rewritten as dd/MM/yyyy.
                 If IsDate(strSplitLine(5).ToString) Then
@@ -345,12 +348,14 @@ Partial Public Class frm140_NonSalaryTDS
                 Dim strImportSection As String = strSplitLine(1).ToString.Trim(""""c)
                 If lstSecMaster.Count > 0 Then
                     Dim drResult As cls26QSecMasterCorporateModel = lstSecMaster.FirstOrDefault(Function(x) x.TDSSection = strImportSection)
+                    If drResult IsNot Nothing Then
                     Dim strSecCode As String = drResult.TDSSection
                     Dim strNatureOfPayment As String = drResult.NatureOfPayment
                     Dim strReturnSecCode As String = drResult.ReturnSecCode
                     drTranRow("TDSSection") = strReturnSecCode
                     drTranRow("NatureOfPayment") = strNatureOfPayment
                     drTranRow("ReturnSecCode") = strReturnSecCode
+                    End If
                 End If
                 If Trim(strSplitLine(13).ToString) = "" Then
                     drTranRow("Rate") = Val(strSplitLine(9).ToString)
@@ -429,5 +434,8 @@ Partial Public Class frm140_NonSalaryTDS
 
         Loop
         Connect.UpdateDataSet(strSQL, dtTranDataSet)
+        Finally
+            filNum.Close()
+        End Try
     End Sub
 End Class
