@@ -261,11 +261,12 @@ Partial Public Class frm140_NonSalaryTDS
     End Sub
     Private Sub checkFVUError()
         Dim objStreamReader As StreamReader
-        ' Replace swaps every case-sensitive "fvu" in the path, folders included: "C:\out\R.fvu"
-        ' becomes "C:\out\R.txt", but "C:\fvu\R.fvu" becomes "C:\txt\R.txt".
-        Dim strTxtFilePath As String = Replace(strOutFilePath, "fvu", "txt")
+        ' Only the file extension is changed, folders are kept: "C:\out\R.fvu" becomes
+        ' "C:\out\R.txt", and "C:\fvu\R.fvu" becomes "C:\fvu\R.txt".
+        Dim strTxtFilePath As String = Path.ChangeExtension(strOutFilePath, "txt")
         If strTxtFilePath <> "" And sprErrorFile_Sheet1.NonEmptyRowCount > 0 Then
             objStreamReader = File.OpenText(strTxtFilePath)
+            Try
             Dim strArray(100) As String
             Dim lineIn As String
             Dim strToFindDate As String
@@ -296,7 +297,9 @@ Partial Public Class frm140_NonSalaryTDS
                                     ' in the challan sheet, so "3" colours row 2. A blank or
                                     ' non-numeric cell gives -1, which is not a valid row.
                                     Dim intRow As Int16 = Val(sprErrorFile_Sheet1.Cells(irow, 4).Text) - 1
-                                    sprChallan_Sheet1.Rows(intRow).BackColor = Color.LightPink
+                                    If intRow >= 0 Then
+                                        sprChallan_Sheet1.Rows(intRow).BackColor = Color.LightPink
+                                    End If
                                 End If
 
                             Next
@@ -332,7 +335,9 @@ Partial Public Class frm140_NonSalaryTDS
                     End Select
                 End If
             Loop
-            objStreamReader.Close()
+            Finally
+                objStreamReader.Close()
+            End Try
         End If
     End Sub
     Private Sub btnValidate_Click(sender As Object, e As EventArgs) Handles btnValidate.Click
