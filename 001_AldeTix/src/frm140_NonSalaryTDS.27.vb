@@ -176,6 +176,9 @@ Partial Public Class frm140_NonSalaryTDS
 
         ' NonEmptyRowCount leaves out the trailing blank row. Three loaded challans add the items
         ' "1", "2" and "3", one per grid row in order.
+        cboChallanID.Items.Clear()
+        cboChallanID.Items.Add("All")
+        cboChallanID.Items.Add("NotPrepared")
         For I = 0 To sprChallan_Sheet1.NonEmptyRowCount - 1
             cboChallanID.Items.Add((I + 1).ToString)
         Next
