@@ -240,6 +240,7 @@ PROC_ERR:
         strFileName = openFile.FileName()
 
         sr = File.OpenText(openFile.FileName)
+        Try
 
         Dim dtAllTransaction As New DataTable
 
@@ -282,7 +283,7 @@ PROC_ERR:
                 drAllTransaction("Quarter") = cboQuarter.Text
                 drAllTransaction("ReturnType") = cboReturnType.Text
                 drAllTransaction("PAN") = strArray(3).ToString.Trim(Chr(34))
-                strPAN = strArray(3).ToString
+                strPAN = strArray(3).ToString.Trim(Chr(34))
                 drAllTransaction("DeducteeName") = strArray(4).ToString.Trim(Chr(34))
 
                 ' Only the first four characters of the section field are matched against
@@ -293,12 +294,14 @@ PROC_ERR:
                 ' columns are left unset.
                 If lstSecMaster.Count > 0 Then
                     Dim secMasterModel = lstSecMaster.FirstOrDefault(Function(x) x.ReturnSecCode = strSection)
+                    If secMasterModel IsNot Nothing Then
                     Dim tdsSection As String = secMasterModel.TDSSection
                     Dim natureOfPayment As String = secMasterModel.NatureOfPayment
                     Dim returnSecCode As String = secMasterModel.ReturnSecCode
                     drAllTransaction("TDSSection") = returnSecCode
                     drAllTransaction("NatureOfPayment") = natureOfPayment
                     drAllTransaction("ReturnSecCode") = returnSecCode
+                    End If
                 End If
 
                 If IsDate(strArray(6).ToString) Then
@@ -396,6 +399,9 @@ PROC_ERR:
         lblStatus.Text = "Imported TDS Record :" & dtAllTransaction.Rows.Count.ToString()
 
         MsgBox("Imported Successfully. Press F6 to refresh the Transactions", MsgBoxStyle.OkOnly, "Result")
+        Finally
+            sr.Close()
+        End Try
     End Sub
 
     Private Sub DownloadSaveForm140TDSTemplateFileToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DownloadSaveForm140TDSTemplateFileToolStripMenuItem.Click
