@@ -73,7 +73,10 @@ Partial Public Class frm140_NonSalaryTDS
             End If
 
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             MessageBox.Show(ex.Message)
+        Finally
+            Me.Cursor = Cursors.Default
         End Try
     End Sub
 End Class
