@@ -258,7 +258,7 @@ Partial Public Class frm140_NonSalaryTDS
 
         objSec = New cls26QSecMasterCorporateModel
         objSec.TDSSection = "393(1)[6(iii).D(b)]"
-        objSec.NatureOfPayment = "Any sum by way of remuneration or fees or commission by whatever name called other than those on which tax is deductible under section 392 to a director of a company-1027"
+        objSec.NatureOfPayment = "Any sum by way of remuneration or fees or commission by whatever name called other than those on which tax is deductible under section 392 to a director of a company-1028"
         objSec.ReturnSecCode = "1028"
         lstSecMaster.Add(objSec)
 
