@@ -339,9 +339,8 @@ ExitErrLine:
                 sprEntry_Sheet1.Cells(5, 3).Value = 0
             Else
                 sprEntry_Sheet1.Cells(0, 5).Value = Math.Round((l_TDSRate * l_AmtPaid / 100), 0)
-                ' The shown tax is rounded to whole units, but the value split below keeps two
-                ' decimals.
-                l_TDSAmt = Math.Round((l_TDSRate * l_AmtPaid / 100), 2)
+                ' The shown tax and the value split below are both rounded to whole units.
+                l_TDSAmt = Math.Round((l_TDSRate * l_AmtPaid / 100), 0)
                 sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(l_TDSAmt / 104 * 100, 0)
                 l_dblNetAmt = Math.Round(l_TDSAmt / 104 * 100, 0)
                 sprEntry_Sheet1.Cells(4, 3).Value = 0
