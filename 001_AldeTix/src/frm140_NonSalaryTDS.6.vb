@@ -160,6 +160,7 @@ Partial Public Class frm140_NonSalaryTDS
                             "AmtSec194N Double NULL," & _
                             "AmtSec194NF20L Double NULL," & _
                             "UIDNo nvarchar(500) NULL," & _
+                            "TDSYesNo nvarchar(50) NULL," & _
                             "PRIMARY KEY (`ID`)" & _
                             ");"
                 RunSqlResumeNext(strTDSTable)
