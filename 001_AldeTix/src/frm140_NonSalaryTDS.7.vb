@@ -89,6 +89,7 @@ Partial Public Class frm140_NonSalaryTDS
                 ' .......................Deductor Info
                 On Error Resume Next
                 txtPRPAN.Text = IIf(IsDBNull(RdrPayment("PRPAN")) = True, "", RdrPayment("PRPAN"))
+                On Error GoTo ErrHandler
             End If
             ' The reader is closed only on this path. An error before this point jumps to the
             ' handler instead.
@@ -151,6 +152,7 @@ Partial Public Class frm140_NonSalaryTDS
                 ' .......................Deductor Info
                 On Error Resume Next
                 txtPRPAN.Text = IIf(IsDBNull(RdrPayment("PRPAN")) = True, "", RdrPayment("PRPAN"))
+                On Error GoTo ErrHandler
 
             End If
             RdrPayment.Close()
