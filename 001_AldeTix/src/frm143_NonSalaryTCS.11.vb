@@ -288,7 +288,11 @@ Partial Public Class frm143_NonSalaryTCS
             If strTagedChallanID <> "" Then
                 ' Branch is not part of any challan query. It only narrows which transactions
                 ' supply the tagged IDs.
-                strSQLQuery = "Select * From " & DBTableNameChallan & "  Where AssesseeNo =" & Val(lblAssesseeNo.Text) & " And FY = '" & lblFY.Text.Replace("'", "''") & "'  And Quarter ='" & cboQuarter.Text.Replace("'", "''") & "' And ReturnType ='" & cboReturnType.Text.Replace("'", "''") & "' And FormType ='143' And ChallanID NOT IN(" & strTagedChallanID & ")"
+                If cboQuarter.Text = "All" Then
+                    strSQLQuery = "Select * From " & DBTableNameChallan & "  Where AssesseeNo =" & Val(lblAssesseeNo.Text) & " And FY = '" & lblFY.Text.Replace("'", "''") & "'  And ReturnType ='" & cboReturnType.Text.Replace("'", "''") & "' And FormType ='143' And ChallanID NOT IN(" & strTagedChallanID & ")"
+                Else
+                    strSQLQuery = "Select * From " & DBTableNameChallan & "  Where AssesseeNo =" & Val(lblAssesseeNo.Text) & " And FY = '" & lblFY.Text.Replace("'", "''") & "'  And Quarter ='" & cboQuarter.Text.Replace("'", "''") & "' And ReturnType ='" & cboReturnType.Text.Replace("'", "''") & "' And FormType ='143' And ChallanID NOT IN(" & strTagedChallanID & ")"
+                End If
             Else
                 ' With no tagged challans there is nothing to exclude, and choosing "All" quarters
                 ' drops the quarter filter.
@@ -437,6 +441,8 @@ Partial Public Class frm143_NonSalaryTCS
                 strSQLQuery = "Select * From " & DBTableNameChallan & "  Where AssesseeNo=" & Val(lblAssesseeNo.Text) & " And FY = '" & lblFY.Text.Replace("'", "''") & "'  And Quarter ='" & cboQuarter.Text.Replace("'", "''") & "' And ReturnType ='" & cboReturnType.Text.Replace("'", "''") & "' And FormType='143'"
             End If
             ' k starts at 0 in this branch too, so rows are written from the top of the sheet.
+            sprChallan_Sheet1.RowCount = 0
+            sprChallan_Sheet1.RowCount = 20
             Dim k As Integer = 0
             If blnIsMySql = False Then
                 Dim dr As SqlDataReader
