@@ -60,10 +60,10 @@ Partial Public Class frm143_NonSalaryTCS
         End If
 
         If MsgBox("This will clear Challan Details and TDS Transaction for the Selected Criterion from the Database." & Chr(13) & Chr(10) & "Do you want to continue?", vbInformation + vbYesNo, "GalreRen Forms") = vbNo Then
-            Exit Sub
+            GoTo EndSub
         End If
 
-        If OFD.FileName.EndsWith(".tds") Then
+        If strFileName.EndsWith(".tds") Then
             strTypeOfFile = "Consolidate"
         Else
             strTypeOfFile = "Text"
@@ -98,7 +98,7 @@ Partial Public Class frm143_NonSalaryTCS
                     Case "FH" 'File Header Record
                         If FVUFields(3) = "C" Then
                             MsgBox("Not Original Return FVU File. Please select Original Return FVU file .", vbInformation)
-                            Exit Sub
+                            GoTo EndSub
                         End If
                         If cboReturnType.Text = "Revised" And FVUFields(4) <> "" Then 'Consolidated TDS File Download
                             MsgBox("This is the Consolidated TDS File of Date " & Strings.Left(FVUFields(4), 2) & "-" & Mid(FVUFields(4), 3, 2) & "-" & Strings.Right(FVUFields(4), 4) & Chr(13) & Chr(10) & "Make sure this file is the latest downloaded consolidated TDS file to avoid any inconveyance in Rejection of TDS Return", vbInformation)
@@ -109,29 +109,29 @@ Partial Public Class frm143_NonSalaryTCS
                     Case "BH" 'Deductor Batch Header
                         If FVUFields(12) <> frmAssesseeIndex.txtTAN.Text.Trim Then
                             MsgBox("TAN Present in File is not matching with the TAN given in Master Index. File will not be imported.", MsgBoxStyle.Information)
-                            Exit Sub
+                            GoTo EndSub
                         End If
 
                         If FVUFields(4) <> "143" Then
                             MsgBox("Not Form 143 File. Could not load the File.", vbInformation)
-                            Exit Sub
+                            GoTo EndSub
                         End If
                         If cboReturnType.Text = "Revised" Then
                             If FVUFields(7) = "" Then
                                 MsgBox("File selected is not a consolidated file. Consolidated file can be request from the NSDL website with your TAN login option.", vbInformation)
-                                Exit Sub
+                                GoTo EndSub
                             End If
                             Dim strPreviousReceiptNo As String
                             strPreviousReceiptNo = FVUFields(8)
                             If FVUFields(8) = txtPreviousReceiptNo.Text Then
                                 If MsgBox("Warning : Receipt No. of Last Accepted Return present in consolidate file is same as that of Last Saved/Processed Return." & Chr(13) & Chr(10) & " If your previously submitted return is Accepted partially of completely then it is mandatory to use the latest consolidate file" & Chr(13) & Chr(10) & " Otherwiese if your receipt no is not matching with last accepted receipt non of any batch(C1 to C9)then it may be rejected" & Chr(13) & Chr(10) & " Do you want to continue", vbCritical + vbYesNo) = vbNo Then
-                                    Exit Sub
+                                    GoTo EndSub
                                 End If
                             End If
                         End If
                         If Not (Strings.Left(FVUFields(16), 4) Like "####" AndAlso Strings.Right(FVUFields(16), 2) Like "##") Then
                             MsgBox("Financial Year present in File is not valid. File will not be imported.", MsgBoxStyle.Information)
-                            Exit Sub
+                            GoTo EndSub
                         End If
                         lblFY.Text = Strings.Left(FVUFields(16), 4) & "-20" & Strings.Right(FVUFields(16), 2)
 
@@ -224,8 +224,13 @@ Partial Public Class frm143_NonSalaryTCS
 
         lblStatus.Text = "File Imported Successfully"
 
-        strConsolidateFilePath27EQ = strTANFVU27EQFile
+        If strTypeOfFile = "Consolidate" Then
+            strConsolidateFilePath27EQ = strFileName
+        Else
+            strConsolidateFilePath27EQ = strTANFVU27EQFile
+        End If
 EndSub:
+        If OpenText IsNot Nothing Then OpenText.Close()
         Exit Sub
 EH:
         MsgBox("frm143_NonSalaryTCS - btnImportTextFile" & Chr(13) & Chr(10) & Err.Description, vbInformation)
