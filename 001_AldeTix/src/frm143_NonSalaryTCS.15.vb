@@ -113,9 +113,9 @@ Partial Public Class frm143_NonSalaryTCS
 
             'Get The Challan Date
             strDep = InputBox("Enter the Date in which you want to prepare Challan", "GalreRen e-TDS Corporate", Date.Today.ToString("dd/MM/yyyy"))
-            ' Pressing Cancel in the InputBox returns an empty string, which fails IsDate, so
-            ' cancelling does not stop the challan. It falls back to today's date, as does any
-            ' text that is not a date.
+            ' Pressing Cancel in the InputBox returns an empty string, which stops the challan.
+            ' Any other text that is not a date falls back to today's date.
+            If strDep = "" Then Exit Sub
             If Not IsDate(strDep) Then
                 strDep = Date.Today.ToString("dd/MM/yyyy")
             End If
@@ -144,7 +144,9 @@ Partial Public Class frm143_NonSalaryTCS
                             End If
                         End If
 
-                        If strTransactionID = "" Then
+                        If Val(sprTransDetails_Sheet1.Cells(i, 19).Value) > 0 Then
+                            ' Rows that already have a challan keep their existing tag.
+                        ElseIf strTransactionID = "" Then
                             ' Val keeps the ID list numeric, e.g. "12, 15, 20", ready for the IN
                             ' clause in the update at 280.
                             strTransactionID = CStr(Val(sprTransDetails_Sheet1.Cells(i, 0).Text))
@@ -190,7 +192,9 @@ Partial Public Class frm143_NonSalaryTCS
                             End If
                         End If
 
-                        If strTransactionID = "" Then
+                        If Val(sprTransDetails_Sheet1.Cells(rows(i), 19).Value) > 0 Then
+                            ' Rows that already have a challan keep their existing tag.
+                        ElseIf strTransactionID = "" Then
                             strTransactionID = CStr(Val(sprTransDetails_Sheet1.Cells(rows(i), 0).Text))
                         Else
                             strTransactionID = strTransactionID & ", " & Val(sprTransDetails_Sheet1.Cells(rows(i), 0).Text)
@@ -350,6 +354,10 @@ L1:
     Private Sub PrepareChallanForAllRecordToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrepareChallanForAllRecordToolStripMenuItem.Click
 
         On Error GoTo L1
+        If cboQuarter.SelectedIndex = -1 Or cboReturnType.SelectedIndex = -1 Then
+            MsgBox("First Select the Quarter and ReturnType for which you want to Prepare the Challan", vbInformation)
+            Exit Sub
+        End If
         If cboSection.Text = "All" Or cboSection.SelectedIndex = -1 Then
             'Provide Message
             If MsgBox("You have not selected the section for which you want to prepare the challan. Make sure that all the transaction you have selected are of same section and also make sure that deductee type must be same either company or non company" & vbCrLf & "Do you want to continue with All and Multiple Section? (If Yes Selected then Section will be Taken of First Transaction in Challan)", vbQuestion + vbYesNo) = vbNo Then
@@ -405,6 +413,7 @@ L1:
 
         'Get The Challan Date
         Dim strDep As String = InputBox("Enter the Date in which you want to prepare Challan", "GalreRen e-TDS Corporate", Date.Today.ToString("dd/MM/yyyy"))
+        If strDep = "" Then Exit Sub
         If Not IsDate(strDep) Then
             strDep = Date.Today.ToString("dd/MM/yyyy")
         End If
