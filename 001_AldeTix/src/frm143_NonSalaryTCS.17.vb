@@ -78,6 +78,7 @@ Partial Public Class frm143_NonSalaryTCS
                 Call ShowDeductorInfo()
                 txtAIN.Focus()
                 lngRecordCount = lngRecordCount + 1
+                Exit Sub
             End If
 
         End If
@@ -219,6 +220,7 @@ Partial Public Class frm143_NonSalaryTCS
                     strImportedFilePath = strImportedFilePath & "\" & frmAssesseeIndex.txtTAN.Text & "_" & lblFY.Text.Substring(0, 4) & Microsoft.VisualBasic.Right(lblFY.Text, 2) & "_27EQ_" & cboQuarter.Text & ".tds"
 
                     System.IO.File.Copy(obOpenDialog.FileName, strImportedFilePath)
+                    strConsolidateFilePath27EQ = strImportedFilePath
 
                 End If
 
@@ -302,9 +304,7 @@ L1:
         ' Doubled backslashes are collapsed before copying.
         FSO.CopyFile(strCINFilePath, Replace(strCopyChallanPath, "\\", "\"))
         Dim strChallanOutPath As String
-        ' Drops the last 20 characters of the path. The result is the containing folder with its
-        ' trailing backslash only when the file name is exactly 20 characters long.
-        strChallanOutPath = Microsoft.VisualBasic.Left(strCINFilePath, (Microsoft.VisualBasic.Len(strCINFilePath)) - 20)
+        strChallanOutPath = System.IO.Path.GetDirectoryName(strCINFilePath) & "\"
         Call CopyNSDLCertificate(strChallanOutPath)
 
 L0:
