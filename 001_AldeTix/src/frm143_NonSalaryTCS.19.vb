@@ -79,8 +79,8 @@ Partial Public Class frm143_NonSalaryTCS
             Acronym = UCase(Mid(frmAssesseeIndex.txtTAN.Text, 3, 3))
         End If
 
-        ' From here on, errors no longer jump to L1. A failed FileOpen or DeleteFile still returns
-        ' True.
+        ' From here until the file is opened, errors no longer jump to L1. A failed DeleteFile
+        ' still returns True.
         On Error Resume Next
         Dim OpenSaveDialog1 As New SaveFileDialog()
         OpenSaveDialog1.Filter = "Text Files (*.txt)|*.txt"
@@ -107,14 +107,15 @@ Partial Public Class frm143_NonSalaryTCS
         ' name included.
         strErrorDirPath = Mid$(strTempOutPath, 1, Len(strTempOutPath) - Len(strFVULogFile))
         strOutFilePath = Mid$(strTempOutPath, 1, Len(strTempOutPath) - Len(strFVULogFile))
-        ' Cuts the suggested name plus 4 characters for ".txt" off the end. "D:\Ret\CD127EQ.txt"
-        ' minus 7 + 4 gives "D:\Ret\". This yields the folder only when the user kept the
-        ' suggested name.
-        strOutDirPath = Mid$(strTempOutPath, 1, Len(strTempOutPath) - Len(Microsoft.VisualBasic.Left(Acronym, 3) & strFormNo) - 4)
+        ' Cuts everything after the last backslash off the end. "D:\Ret\CD127EQ.txt" gives
+        ' "D:\Ret\".
+        strOutDirPath = Mid$(strTempOutPath, 1, InStrRev(strTempOutPath, "\"))
         str27APath = strOutDirPath
-        strCopyChallanPath = Microsoft.VisualBasic.Replace(strOutFilePath, Microsoft.VisualBasic.Left(Acronym, 3) & strFormNo & ".txt", "")
+        strCopyChallanPath = strOutDirPath
 
         ' Creates or truncates the file and leaves it open as file number 2.
+        FileClose(2)
+        On Error GoTo L1
         FileOpen(2, strSavePath, OpenMode.Output)
 
         On Error Resume Next
