@@ -18,6 +18,8 @@ Partial Public Class frm143_NonSalaryTCS
         Me.Cursor = Cursors.WaitCursor
 
         Dim strOLD As String
+        Dim dr As SqlClient.SqlDataReader = Nothing
+        Dim myReader As MySql.Data.MySqlClient.MySqlDataReader = Nothing
 
         strOLD = "Followig Procedure will be perform with this option." & vbCrLf & vbCrLf
 
@@ -89,7 +91,6 @@ Partial Public Class frm143_NonSalaryTCS
             DataGateway.CheckDatabaseConnection()
 
             If blnIsMySql = False Then
-                Dim dr As SqlClient.SqlDataReader
                 dr = GetReader(strSQL)
 
                 FileOpen(3, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1\PANList.txt", OpenMode.Output)
@@ -124,7 +125,6 @@ Partial Public Class frm143_NonSalaryTCS
 
                 dr.Close()
             Else
-                Dim myReader As MySql.Data.MySqlClient.MySqlDataReader
                 myReader = GetReaderMysql(strSQL)
 
                 FileOpen(3, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1\PANList.txt", OpenMode.Output)
@@ -225,6 +225,8 @@ Partial Public Class frm143_NonSalaryTCS
 
                     Loop
 
+                    dsValid.Close()
+
                     ' The changes are written back once, after the whole file is read, using the
                     ' same select text that loaded dt.
                     UpdateDataSet(strSQL, dt)
@@ -242,6 +244,8 @@ Partial Public Class frm143_NonSalaryTCS
                         Application.DoEvents()
 
                     Loop
+
+                    ds.Close()
                 End If
 
                 lblStatus.Text = ""
@@ -271,6 +275,10 @@ ExitHandler:
         Exit Sub
 
 ErrorHandler:
+
+        FileClose(3)
+        If dr IsNot Nothing Then dr.Close()
+        If myReader IsNot Nothing Then myReader.Close()
 
         MsgBox("frm143_NonSalaryTCS - btnVerifyPAN_Click :" & vbCrLf & Err.Description)
 
