@@ -232,7 +232,10 @@ ErrHandle:
         Do While ieApp.Busy
             Application.DoEvents()
         Loop
+        Err.Clear()
         Do While ieApp.ReadyState <> tagREADYSTATE.READYSTATE_COMPLETE
+            If Err.Number <> 0 Then Exit Do
+            Application.DoEvents()
         Loop
 
         ieApp.Document.getElementById("TAN_NO").value = frmAssesseeIndex.txtTAN.Text.ToString
@@ -260,7 +263,7 @@ ErrHandle:
                     If IsDate(sprChallan_Sheet1.Cells(Cnt, 14).Text) = True Then
 
                         Dim myDate As Date
-                        myDate = CDate(CDate(sprChallan_Sheet1.Cells(Cnt, 14).Text).ToString("dd/MM/yyyy"))
+                        myDate = CDate(sprChallan_Sheet1.Cells(Cnt, 14).Text)
                         ' For a Revised return, the first dated row sets msFrom to one year before
                         ' today and msToday stays at today. Later rows can only push the end date
                         ' beyond today, never before it.
@@ -281,7 +284,7 @@ ErrHandle:
                 If IsDate(sprChallan_Sheet1.Cells(Cnt, 14).Text) = True Then
 
                     Dim myDate As Date
-                    myDate = CDate(CDate(sprChallan_Sheet1.Cells(Cnt, 14).Text).ToString("dd/MM/yyyy"))
+                    myDate = CDate(sprChallan_Sheet1.Cells(Cnt, 14).Text)
                     ' For other return types, the first dated row seeds both bounds, so the end
                     ' becomes the latest challan date found, even if that is before today.
                     If m = 1 Then
