@@ -79,7 +79,7 @@ Partial Public Class frm143_NonSalaryTCS
                 Dim strFormTransTable As String
                 Dim strDedMasterTable As String
 
-                ' Only the identifier quoting differs between back ends: brackets here, backticks
+                ' Identifier quoting differs between back ends: brackets here, backticks
                 ' for MySQL. The master table name is the same for both.
                 If blnIsMySql = False Then
                     strFormTransTable = "[TDSForm143_NonSalaryTCSTransaction_" & strTaxYear & "]"
@@ -92,9 +92,9 @@ Partial Public Class frm143_NonSalaryTCS
                 ' The UPDATE joins on the exact DeducteeName and AssesseeNo, and reads only master
                 ' rows for form 27EQ. Transaction rows with no matching master name keep their
                 ' current PAN and status.
-                strSql = "Update " & strFormTransTable & " Set " & strFormTransTable & ".PAN =" & strDedMasterTable & ".PAN ," _
+                strSql = "Update " & strFormTransTable & IIf(blnIsMySql, ", " & strDedMasterTable, "") & " Set " & strFormTransTable & ".PAN =" & strDedMasterTable & ".PAN ," _
                          & strFormTransTable & ".DeducteeStatus=" & strDedMasterTable & ".Status " _
-                         & " From " & strDedMasterTable & _
+                         & IIf(blnIsMySql, "", " From " & strDedMasterTable) & _
                          " Where " & strFormTransTable & ".DeducteeName = " & strDedMasterTable & ".DeducteeName  " _
                          & " and " & strFormTransTable & ".AssesseeNo = " & strDedMasterTable & ".AssesseeNo  " _
                          & " And " & strDedMasterTable & ".FormNo ='27EQ' " _
