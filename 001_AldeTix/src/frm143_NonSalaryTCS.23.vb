@@ -18,6 +18,8 @@ Partial Public Class frm143_NonSalaryTCS
 #Region "PCTDS File Generate Events"
     Private Sub GenerateZIPFile()
         On Error GoTo L1
+        Dim sourceFile As Stream = Nothing
+        Dim destinationFile As Stream = Nothing
 
         Dim strFvuFileName As String
         strFvuFileName = frmAssesseeIndex.txtTAN.Text & "_" & "143" & "_" & cboQuarter.Text & "_" & Microsoft.VisualBasic.Left(lblFY.Text, 4) & Microsoft.VisualBasic.Right(lblFY.Text, 2) & ".pdf"
@@ -38,13 +40,14 @@ Partial Public Class frm143_NonSalaryTCS
             ' The whole path is upper-cased before ".FVU" is swapped. For example, c:\out\ret.fvu
             ' becomes C:\OUT\RET.zip, which is the same location on Windows.
             strZipPath = strOutFilePath.ToUpper.Replace(".FVU", ".zip")
-            ' Returning here leaves timFVUZip enabled and skips btnF10_Click. Later ticks reach
-            ' this same exit while the zip exists.
-            If File.Exists(strZipPath) Then
+            ' Returning here, when the zip is not older than the return file, stops timFVUZip and
+            ' skips btnF10_Click.
+            If File.Exists(strZipPath) AndAlso File.GetLastWriteTime(strZipPath) >= File.GetLastWriteTime(strOutFilePath) Then
+                timFVUZip.Enabled = False
                 Exit Sub
             End If
-            Dim sourceFile As Stream = New System.IO.FileStream(strOutFilePath, FileMode.Open, FileAccess.Read)
-            Dim destinationFile As Stream = New FileStream(strZipPath, FileMode.Create, FileAccess.Write)
+            sourceFile = New System.IO.FileStream(strOutFilePath, FileMode.Open, FileAccess.Read)
+            destinationFile = New FileStream(strZipPath, FileMode.Create, FileAccess.Write)
             Dim output As New ICSharpCode.SharpZipLib.Zip.ZipOutputStream(destinationFile)
             Dim entry As New ZipEntry(Path.GetFileName(strOutFilePath))
             output.PutNextEntry(entry)
@@ -66,6 +69,8 @@ Partial Public Class frm143_NonSalaryTCS
 L0:
         Exit Sub
 L1:
+        If sourceFile IsNot Nothing Then sourceFile.Close()
+        If destinationFile IsNot Nothing Then destinationFile.Close()
         MsgBox("frm143_NonSalaryTCS- GenerateZIPFile :" & vbCrLf & Err.Description)
         Resume L0
     End Sub
@@ -162,11 +167,11 @@ L1:
             If cboReturnType.Text = "Revised" Then
                 If sprChallan_Sheet1.Cells(iRow, 2).Text <> "" Then
                     If IsDate(sprChallan_Sheet1.Cells(iRow, 14).Text) = True Then
-                        dtToDate = CDate(sprChallan_Sheet1.Cells(iRow, 14).Text).ToString("dd/MM/yyyy")
+                        dtToDate = CDate(sprChallan_Sheet1.Cells(iRow, 14).Text)
                         ' At the first dated challan the start date is reset to one year before
                         ' today.
                         If iCount = 1 Then
-                            dtFromDate = CDate(dtLastDate.AddYears(-1).ToString("dd/MM/yyyy"))
+                            dtFromDate = dtLastDate.AddYears(-1)
                         End If
                         ' dtLastDate starts at today, so only challan dates after today move the
                         ' end of the range.
@@ -182,9 +187,9 @@ L1:
 
             Else
                 If IsDate(sprChallan_Sheet1.Cells(iRow, 14).Text) = True Then
-                    dtToDate = CDate(sprChallan_Sheet1.Cells(iRow, 14).Text).ToString("dd/MM/yyyy")
+                    dtToDate = CDate(sprChallan_Sheet1.Cells(iRow, 14).Text)
                     If iCount = 1 Then
-                        dtFromDate = CDate(dtLastDate.AddYears(-1).ToString("dd/MM/yyyy"))
+                        dtFromDate = dtLastDate.AddYears(-1)
                     End If
                     If Date.Compare(dtToDate, dtLastDate) > 0 Then
                         dtLastDate = dtToDate
