@@ -15,10 +15,10 @@ Partial Public Class frm143_NonSalaryTCS
         ' from the active challan row.
         Dim clsTCSChallanDetails As String() = {strNatureofPayment, Val(sprChallan_Sheet1.Cells(sprChallan_Sheet1.ActiveRowIndex, 4).Value), Val(sprChallan_Sheet1.Cells(sprChallan_Sheet1.ActiveRowIndex, 5).Value), Val(sprChallan_Sheet1.Cells(sprChallan_Sheet1.ActiveRowIndex, 6).Value), Val(sprChallan_Sheet1.Cells(sprChallan_Sheet1.ActiveRowIndex, 7).Value), Val(sprChallan_Sheet1.Cells(sprChallan_Sheet1.ActiveRowIndex, 8).Value), Val(sprChallan_Sheet1.Cells(sprChallan_Sheet1.ActiveRowIndex, 9).Value), Val(sprChallan_Sheet1.Cells(sprChallan_Sheet1.ActiveRowIndex, 10).Value)}
         Dim clsITD As New clsITD
-        ' The year argument is the last four characters of lblFY, a hyphen, then Val of its last
-        ' two characters, so a leading zero is dropped, as in "09" becoming "9". The challan
-        ' download below passes lblFY unchanged instead.
-        clsITD.loginITD("281", frmAssesseeIndex.txtTAN.Text, frmAssesseeIndex.txtDeductorEfilingOtherFormPassword.Text, Strings.Right(lblFY.Text, 4) & "-" & Val(Strings.Right(lblFY.Text, 2)), clsTCSChallanDetails)
+        ' The year argument is the assessment year in the form GetAYIndex reads: lblFY
+        ' "2025-2026" gives "2026-2027". The challan download below passes lblFY unchanged
+        ' instead.
+        clsITD.loginITD("281", frmAssesseeIndex.txtTAN.Text, frmAssesseeIndex.txtDeductorEfilingOtherFormPassword.Text, Strings.Right(lblFY.Text, 4) & "-" & (Val(Strings.Right(lblFY.Text, 4)) + 1), clsTCSChallanDetails)
     End Sub
 #End Region
 
@@ -164,6 +164,7 @@ ErrHand:
             Dim filepath As String
             filepath = strErrortxt
             objfiletxt = IO.File.OpenText(filepath)
+            Try
             Dim strarry(100) As String
             Dim strreadtxt As String
             While Not objfiletxt.EndOfStream
@@ -228,7 +229,9 @@ ErrHand:
                     End Select
                 End If
             End While
-            objfiletxt.Close()
+            Finally
+                objfiletxt.Close()
+            End Try
         End If
 
     End Sub
@@ -244,9 +247,13 @@ ErrHand:
                     sprTransDetails_Sheet1.Cells(inttransrowSelected, 39).Text = ""
                 End If
             Next
-            checkFVUError()
+            Try
+                checkFVUError()
 
-            ShowMessage("Error has been marked in respective form.Please check")
+                ShowMessage("Error has been marked in respective form.Please check")
+            Catch ex As Exception
+                System.Windows.Forms.MessageBox.Show(ex.Message)
+            End Try
         Else
             ShowMessage("Error not found.")
         End If
