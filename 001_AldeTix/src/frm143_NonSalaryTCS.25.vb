@@ -122,6 +122,9 @@ Partial Public Class frm143_NonSalaryTCS
             rsChallanMysql.Close()
         End If
         Dim i As Short
+        cboChallanID.Items.Clear()
+        cboChallanID.Items.Add("All")
+        cboChallanID.Items.Add("NotPrepared")
         For i = 0 To sprChallan_Sheet1.NonEmptyRowCount - 1
             cboChallanID.Items.Add((i + 1).ToString)
         Next i
