@@ -185,6 +185,7 @@ ErrLine:
         Dim strSql, strTableName As String
         Dim dtTDS27EQ As New DataTable
         Dim drTDS27EQ As DataRow
+        On Error GoTo ErrLine
 
         Dim openFilDia As New OpenFileDialog
         openFilDia.Filter = "TCS Tab Delimited Files (*.txt)| *.txt"
@@ -246,7 +247,7 @@ ErrLine:
                 ' The section code is the first four characters after the quotes are removed. It
                 ' is matched against column 3 of the customize sheet to build "code-description".
                 ' When nothing matches, NatureOfPayment stays unset.
-                Dim strReturnSecCode As String = fieldArray(11).Trim(ChrW(34)).Substring(0, 4).ToString
+                Dim strReturnSecCode As String = Microsoft.VisualBasic.Left(fieldArray(11).Trim(ChrW(34)), 4)
                 If strReturnSecCode <> "" Then
                     drTDS27EQ("ReturnSecCode") = strReturnSecCode
                     drTDS27EQ("TDSSection") = strReturnSecCode
@@ -278,11 +279,12 @@ ErrLine:
                 If IsDate(fieldArray(20)) = True Then
                     drTDS27EQ("CentGovtPayDate") = fieldArray(20)
                 End If
-                ' From here to the end of the procedure, including later lines of the file, any
-                ' run-time error moves on to the next statement. A line without field 21 is still
+                ' For the TDSYesNo statement only, a run-time error moves on to the next
+                ' statement. A line without field 21 is still
                 ' added, with TDSYesNo unset.
                 On Error Resume Next
                 drTDS27EQ("TDSYesNo") = IIf(fieldArray(21).Trim(ChrW(34)).StartsWith("Y") = True, "Y", "N")
+                On Error GoTo ErrLine
 
                 drTDS27EQ("Branch") = cboBranch.Text
 
@@ -300,6 +302,7 @@ ErrLine:
 EndLine:
         Exit Sub
 ErrLine:
+        If ff IsNot Nothing Then ff.Close()
         MsgBox("Error at frm143_NonSalaryTCS - ImportTabDelimitedFile :" & vbNewLine & Err.Description, MsgBoxStyle.OkOnly, Me.Text)
         GoTo EndLine
     End Sub
