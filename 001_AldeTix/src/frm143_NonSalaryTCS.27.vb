@@ -63,7 +63,10 @@ Partial Public Class frm143_NonSalaryTCS
 
             End If
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
             MessageBox.Show(ex.Message)
+        Finally
+            Me.Cursor = Cursors.Default
         End Try
     End Sub
 
