@@ -187,11 +187,10 @@ L2:
         End If
 
 
-        ' Tax is (5,1) times the rate over 100, rounded to a whole number with Math.Round's
-        ' default to-even rule: 125000 at 0.1 gives 125, but 2500 at 0.1 gives 2.5, which becomes
-        ' 2.
-        sprEntry_Sheet1.Cells(0, 5).Value = Math.Round(dblTCSRate * dblTDSRate / 100, 0)
-        dblTDS = Math.Round(dblTCSRate * dblTDSRate / 100, 0)
+        ' Tax is (5,1) times the rate over 100, rounded to 2 places with Math.Round's
+        ' default to-even rule: 125000 at 0.1 gives 125, and 2500 at 0.1 gives 2.5.
+        sprEntry_Sheet1.Cells(0, 5).Value = Math.Round(dblTCSRate * dblTDSRate / 100, 2)
+        dblTDS = Math.Round(dblTCSRate * dblTDSRate / 100, 2)
         sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTDS, 2)
 
 L1:
@@ -202,7 +201,7 @@ L2:
     End Sub
 
     ''' <summary>
-    ''' Same as CalculateTDS, except the tax written to (3,3) is rounded to 0 places instead of 2.
+    ''' Same as CalculateTDS, except the tax is rounded to 0 places instead of 2.
     ''' </summary>
     Private Sub CalculateTDSRounded(ByVal blnEC As Boolean, ByVal blnSC As Boolean, ByVal dblSCRate As Double)
         On Error GoTo L2
@@ -261,7 +260,7 @@ Err:
                         blnSC = False
                         blnEC = False
                         dblSCRate = 0
-                        GetTDSTCSRate(lblFY.Text, sprEntry_Sheet1.Cells(5, 7).Text, sprEntry_Sheet1.Cells(4, 5).Text, Strings.Left(sprEntry_Sheet1.Cells(1, 3).Text, 4), sprEntry_Sheet1.Cells(2, 3).Text, Val(sprEntry_Sheet1.Cells(5, 1).Value), dblTCSRate, "", blnClick, sprEntry_Sheet1.Cells(2, 5).Text, sprEntry_Sheet1.Cells(3, 5).Text, blnEC, blnSC, dblSCRate, "143", , sprEntry_Sheet1.Cells(0, 1).Text)
+                        GetTDSTCSRate(lblFY.Text, sprEntry_Sheet1.Cells(5, 7).Text, sprEntry_Sheet1.Cells(4, 5).Text, Strings.Left(sprEntry_Sheet1.Cells(1, 3).Text, 1), sprEntry_Sheet1.Cells(2, 3).Text, Val(sprEntry_Sheet1.Cells(5, 1).Value), dblTCSRate, "", blnClick, sprEntry_Sheet1.Cells(2, 5).Text, sprEntry_Sheet1.Cells(3, 5).Text, blnEC, blnSC, dblSCRate, "143", , sprEntry_Sheet1.Cells(0, 1).Text)
                         sprEntry_Sheet1.Cells(6, 1).Text = Math.Round(dblTCSRate, 4)
                         If blnRoundTDS Then
                             CalculateTDSRounded(blnEC, blnSC, dblSCRate)
@@ -291,9 +290,9 @@ Err:
         ' (5,3), e.g. 125 + 0 + 0 = 125. This runs after every edit, even in cells not listed
         ' above.
         sprEntry_Sheet1.Cells(0, 5).Value = Val(sprEntry_Sheet1.Cells(3, 3).Value) + Val(sprEntry_Sheet1.Cells(4, 3).Value) + Val(sprEntry_Sheet1.Cells(5, 3).Value)
-        ' Adds the current total to the value already in (1,5) rather than replacing it, so it
-        ' grows on every edit: starting at 100, two edits with a total of 125 leave it at 350.
-        sprEntry_Sheet1.Cells(1, 5).Value = Val(sprEntry_Sheet1.Cells(1, 5).Value) + Val(sprEntry_Sheet1.Cells(0, 5).Value)
+        ' Sets (1,5) to the amount in (5,1) plus the total in (0,5), replacing the value already
+        ' there: 100000 + 2000 = 102000.
+        sprEntry_Sheet1.Cells(1, 5).Value = Val(sprEntry_Sheet1.Cells(5, 1).Value) + Val(sprEntry_Sheet1.Cells(0, 5).Value)
         ' The flag in (4,1) is "Y" only when the tax in (3,3) is above zero.
         If Val(sprEntry_Sheet1.Cells(3, 3).Value) > 0 Then
             sprEntry_Sheet1.Cells(4, 1).Text = "Y"
