@@ -172,6 +172,8 @@ L1:
         ' The message names the form and method so the source of the failure can be told apart
         ' from other forms.
         MsgBox("Error at frm143_NonSalaryTCS : LoadDeductorInfo " & vbCrLf & Err.Description, vbInformation)
+        If tdrNew IsNot Nothing AndAlso Not tdrNew.IsClosed Then tdrNew.Close()
+        If tdrNewMysql IsNot Nothing AndAlso Not tdrNewMysql.IsClosed Then tdrNewMysql.Close()
         ' After an error, execution continues at L0, so the previous acknowledgement lookup still
         ' runs but the "INDIA" defaults above are skipped.
         Resume L0
