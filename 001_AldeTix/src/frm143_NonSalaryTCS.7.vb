@@ -410,6 +410,8 @@ Err_Handler:
                 sprEntry_Sheet1.Cells(3, 3).Value = reader("TDS")
                 sprEntry_Sheet1.Cells(4, 3).Value = reader("Surcharge")
                 sprEntry_Sheet1.Cells(5, 3).Value = reader("EduCess")
+                sprEntry_Sheet1.Cells(0, 5).Value = reader("TotalTDS")
+                sprEntry_Sheet1.Cells(1, 5).Value = reader("AmtAfterTDS")
                 sprEntry_Sheet1.Cells(1, 3).Text = GetReasonCode(reader("ReasonForDeduction"))
                 sprEntry_Sheet1.Cells(2, 3).Text = reader("CertNo").ToString
                 sprEntry_Sheet1.Cells(0, 9).Text = reader("ChallanStatus").ToString
