@@ -97,6 +97,7 @@ Partial Public Class frm143_NonSalaryTCS
 
         sprEntry_Sheet1.Cells(0, 9).Text = ""
         sprEntry_Sheet1.Cells(1, 9).Text = ""
+        sprEntry_Sheet1.Cells(2, 9).Text = ""
         sprEntry_Sheet1.Cells(3, 9).Text = ""
         sprEntry_Sheet1.Cells(4, 9).Text = ""
         sprEntry_Sheet1.Cells(5, 9).Text = ""
