@@ -1156,8 +1156,8 @@ Partial Public Class frm143_NonSalaryTCS
         End If
 
         If blnPeriod = True Then
-            If GalreRen_TDS.blnIsMySql = False Then
-                If IsDate(mskPeriodFrom.Text) And IsDate(mskPeriodTo.Text) Then
+            If IsDate(mskPeriodFrom.Text) And IsDate(mskPeriodTo.Text) Then
+                If GalreRen_TDS.blnIsMySql = False Then
                     strSelectQuery1 = strSelectQuery1 & " And Convert(smalldatetime,PaymentDate,103)>= Convert(smalldatetime,'" & mskPeriodFrom.Text & "',103) " _
                                                   & " And Convert(smalldatetime,PaymentDate,103) <=Convert(smalldatetime,'" & mskPeriodTo.Text & "',103)"
                 Else
