@@ -122,7 +122,7 @@ Partial Public Class frm144_NonSalaryNonResidence
                     drwRow.Item("JoiningDate") = ""
                     drwRow.Item("LeavingDate") = ""
                     drwRow.Item("Branch") = ""
-                    drwRow.Item("ResStatus") = "Resident"
+                    drwRow.Item("ResStatus") = "Non-Resident"
                     ' A null flag counts as not verified. Only an exact "Y" sets PANVerified to 1.
                     If IIf(IsDBNull(rdrRecordSet("PANFlag")) = True, "", rdrRecordSet("PANFlag")) = "Y" Then
                         drwRow.Item("PANVerified") = 1
@@ -186,7 +186,7 @@ Partial Public Class frm144_NonSalaryNonResidence
                     drwRow.Item("JoiningDate") = ""
                     drwRow.Item("LeavingDate") = ""
                     drwRow.Item("Branch") = ""
-                    drwRow.Item("ResStatus") = "Resident"
+                    drwRow.Item("ResStatus") = "Non-Resident"
                     If IIf(IsDBNull(dtrRecordSetmySql("PANFlag")) = True, "", dtrRecordSetmySql("PANFlag")) = "Y" Then
                         drwRow.Item("PANVerified") = 1
                     Else
@@ -247,7 +247,7 @@ Partial Public Class frm144_NonSalaryNonResidence
                     drwRow.Item("JoiningDate") = ""
                     drwRow.Item("LeavingDate") = ""
                     drwRow.Item("Branch") = ""
-                    drwRow.Item("ResStatus") = "Resident"
+                    drwRow.Item("ResStatus") = "Non-Resident"
                     drwRow.Item("PANVerified") = 0
                     dtTable.Rows.Add(drwRow)
                 End If
@@ -287,7 +287,7 @@ Partial Public Class frm144_NonSalaryNonResidence
                     drwRow.Item("JoiningDate") = ""
                     drwRow.Item("LeavingDate") = ""
                     drwRow.Item("Branch") = ""
-                    drwRow.Item("ResStatus") = "Resident"
+                    drwRow.Item("ResStatus") = "Non-Resident"
                     drwRow.Item("PANVerified") = 0
                     dtTable.Rows.Add(drwRow)
                 End If
@@ -321,9 +321,8 @@ Partial Public Class frm144_NonSalaryNonResidence
                 " And isnull(" & strDeducteeTransactionTable & ".DeducteeName,'') <> isnull(" & strDeducteeTable & ".DeducteeName,'')" & _
                 " And TDS_DeducteeDetails.FormNo='27Q' "
         Else
-            strSQL = "Update " & strDeducteeTransactionTable & _
+            strSQL = "Update " & strDeducteeTransactionTable & ", " & strDeducteeTable & _
                 "   Set " & strDeducteeTransactionTable & ".DeducteeName=" & strDeducteeTable & ".DeducteeName " & _
-                " From " & strDeducteeTable & _
                 " Where " & _
                 "  ifnull(" & strDeducteeTransactionTable & ".PAN,'')=ifnull(" & strDeducteeTable & ".PAN,'')" & _
                 " And " & strDeducteeTransactionTable & ".AssesseeNo = " & strDeducteeTable & ".AssesseeNo" & _
