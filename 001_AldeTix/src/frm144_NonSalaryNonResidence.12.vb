@@ -265,7 +265,11 @@ Partial Public Class frm144_NonSalaryNonResidence
             If TagedChallanID <> "" Then
                 ' The challan table is shared across years and forms, so FY and FormType '144' are
                 ' what limit it to this screen. No branch condition is applied to this table.
-                strSelectQuery = "Select * From " & strTDSChallanTable & "  Where AssesseeNo =" & Val(lblAssesseeNo.Text) & " And FY = '" & lblFY.Text.Replace("'", "''") & "'  And Quarter ='" & cboQuarter.Text.Replace("'", "''") & "' And ReturnType ='" & cboReturnType.Text.Replace("'", "''") & "' And FormType ='144' And ChallanID NOT IN(" & TagedChallanID & ")"
+                If cboQuarter.Text = "All" Then
+                    strSelectQuery = "Select * From " & strTDSChallanTable & "  Where AssesseeNo =" & Val(lblAssesseeNo.Text) & " And FY = '" & lblFY.Text.Replace("'", "''") & "'  And ReturnType ='" & cboReturnType.Text.Replace("'", "''") & "' And FormType ='144' And ChallanID NOT IN(" & TagedChallanID & ")"
+                Else
+                    strSelectQuery = "Select * From " & strTDSChallanTable & "  Where AssesseeNo =" & Val(lblAssesseeNo.Text) & " And FY = '" & lblFY.Text.Replace("'", "''") & "'  And Quarter ='" & cboQuarter.Text.Replace("'", "''") & "' And ReturnType ='" & cboReturnType.Text.Replace("'", "''") & "' And FormType ='144' And ChallanID NOT IN(" & TagedChallanID & ")"
+                End If
             Else
                 ' With no tagged IDs, every form-144 challan for the assessee and FY is listed.
                 ' The quarter filter applies unless the quarter is "All".
@@ -392,8 +396,10 @@ Partial Public Class frm144_NonSalaryNonResidence
             Else
                 strSelectQuery = "Select * From " & strTDSChallanTable & "  Where AssesseeNo=" & Val(lblAssesseeNo.Text) & " And FY = '" & lblFY.Text.Replace("'", "''") & "'  And Quarter ='" & cboQuarter.Text.Replace("'", "''") & "' And ReturnType ='" & cboReturnType.Text.Replace("'", "''") & "' And FormType='144'"
             End If
-            ' Rows are written from the top again. RowCount is not reset on this path, so each row
-            ' written overwrites the cells it sets.
+            ' Rows are written from the top again. RowCount is reset first, so no earlier row,
+            ' text or colour is left below the new ones.
+            sprChallan_Sheet1.RowCount = 0
+            sprChallan_Sheet1.RowCount = 20
             i = 0
             If blnIsMySql = False Then
                 myReader = GetReader(strSelectQuery)
