@@ -242,8 +242,8 @@ Partial Public Class frm144_NonSalaryNonResidence
         txtTDSTotal.Text = ""
         ' Only rows kept visible by the filter are added to the totals.
         For intRow = 0 To RowIndices.Length - 1
-            txtAmtPaidTotal.Text = Val(txtAmtPaidTotal.Text) + Val(sprTransDetails_Sheet1.Cells(RowIndices(intRow), 9).Value)
-            txtTDSTotal.Text = Val(txtTDSTotal.Text) + Val(sprTransDetails_Sheet1.Cells(RowIndices(intRow), 13).Value)
+            txtAmtPaidTotal.Text = Val(txtAmtPaidTotal.Text) + Val(sprTransDetails_Sheet1.Cells(RowIndices(intRow), 10).Value)
+            txtTDSTotal.Text = Val(txtTDSTotal.Text) + Val(sprTransDetails_Sheet1.Cells(RowIndices(intRow), 14).Value)
         Next
     End Sub
 
