@@ -40,23 +40,27 @@ Partial Public Class frm144_NonSalaryNonResidence
                     OpenFileDialog1.Filter = "TDS Consolidated Files (*.tds)| *.tds"
                     OpenFileDialog1.FilterIndex = 1
                     If OpenFileDialog1.ShowDialog() = DialogResult.Cancel Then Exit Sub
-                    objPCTextFile = File.OpenText(OpenFileDialog1.FileName)
+                    strFileName = OpenFileDialog1.FileName
+                    objPCTextFile = File.OpenText(strFileName)
                 End If
             Else
                 OpenFileDialog1.Filter = "TDS Consolidated Files (*.tds)| *.tds"
                 OpenFileDialog1.FilterIndex = 1
                 If OpenFileDialog1.ShowDialog() = DialogResult.Cancel Then Exit Sub
-                objPCTextFile = File.OpenText(OpenFileDialog1.FileName)
+                strFileName = OpenFileDialog1.FileName
+                objPCTextFile = File.OpenText(strFileName)
             End If
         Else
             OpenFileDialog1.Filter = "TDS Text Files (*.txt)| *.txt|TDS Consolidated Files (*.tds)| *.tds"
             OpenFileDialog1.FilterIndex = 1
             If OpenFileDialog1.ShowDialog() = DialogResult.Cancel Then Exit Sub
-            objPCTextFile = File.OpenText(OpenFileDialog1.FileName)
+            strFileName = OpenFileDialog1.FileName
+            objPCTextFile = File.OpenText(strFileName)
         End If
+        Try
         ' Nothing is deleted unless the user confirms here.
         If MsgBox("This will clear Challan Details and TDS Transaction for the Selected Criterion from the Database." & vbCrLf & "Do you want to continue?", MsgBoxStyle.YesNo + MsgBoxStyle.Information, "GalreRen Forms") = MsgBoxResult.No Then Exit Sub
-        If OpenFileDialog1.FileName.EndsWith(".tds") Then
+        If strFileName.EndsWith(".tds") Then
             strTypeOfFile = "Consolidate"
         Else
             strTypeOfFile = "Text"
@@ -223,9 +227,11 @@ Partial Public Class frm144_NonSalaryNonResidence
         End If
         Call AddDeducteeToDeducteeMaster()
         lblStatus.Text = "File Imported Successfully"
-        ' This saves the default candidate path built above, even when a different file was
-        ' browsed.
-        strConsolidateFilePath27Q = strFileName
+        ' This saves the path of the consolidated file that was imported.
+        If strTypeOfFile = "Consolidate" Then strConsolidateFilePath27Q = strFileName
+        Finally
+            objPCTextFile.Close()
+        End Try
     End Sub
 
     'Subroutine to Decode Nature of Remittance
