@@ -43,7 +43,7 @@ Partial Public Class frm144_NonSalaryNonResidence
             Case "05"
                 Return "AMERICAN SAMOA-05"
             Case "06"
-                Return " AndORRA-06"
+                Return "ANDORRA-06"
             Case "07"
                 Return "ANGOLA-07"
             Case "08"
