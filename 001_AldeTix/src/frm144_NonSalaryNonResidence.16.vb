@@ -283,11 +283,11 @@ Partial Public Class frm144_NonSalaryNonResidence
         ' The previous acknowledgement number comes from the same field 8 as the previous receipt
         ' number.
         txtPreviousAckNo.Text = FVUFields(8)
+        Exit Sub
 Err1:
 
-        Exit Sub
         MsgBox("Error at frm144_NonSalaryNonResidence - ReadBatchHeader" & vbCrLf & Err.Description)
-        Resume Err1
+        Resume Next
 
     End Sub
 
