@@ -97,17 +97,18 @@ Partial Public Class frm144_NonSalaryNonResidence
                                 strMajorHead = "021-NonCompany"
                             End If
                         End If
-                        If strID = "" Then
-                            ' The IDs are run through Val and joined with ", " so the list can be
-                            ' dropped straight into the IN() clause. A non-numeric ID becomes 0.
-                            strID = CStr(Val(sprTransDetails_Sheet1.Cells(i, 0).Text))
-                        Else
-                            strID = strID & ", " & CStr(Val(sprTransDetails_Sheet1.Cells(i, 0).Text))
+                        If Val(sprTransDetails_Sheet1.Cells(i, 19).Value) = 0 Then
+                            If strID = "" Then
+                                ' The IDs are run through Val and joined with ", " so the list can be
+                                ' dropped straight into the IN() clause. A non-numeric ID becomes 0.
+                                strID = CStr(Val(sprTransDetails_Sheet1.Cells(i, 0).Text))
+                            Else
+                                strID = strID & ", " & CStr(Val(sprTransDetails_Sheet1.Cells(i, 0).Text))
+                            End If
                         End If
                         ' Only rows with 0 in column 19 are added to the totals and charged
                         ' interest. Rows with any other value there count as already having a
-                        ' challan. Their IDs still go into strID above, because that list is built
-                        ' before this check.
+                        ' challan. Their IDs are left out of strID above as well.
                         If Val(sprTransDetails_Sheet1.Cells(i, 19).Value) = 0 Then
                             TransactionAmount = 0
                             lngTotalTDS = lngTotalTDS + Val(sprTransDetails_Sheet1.Cells(i, 11).Value)
@@ -147,10 +148,12 @@ Partial Public Class frm144_NonSalaryNonResidence
                                 strMajorHead = "021-NonCompany"
                             End If
                         End If
-                        If strID = "" Then
-                            strID = CStr(Val(sprTransDetails_Sheet1.Cells(RowIndexs(i), 0).Text))
-                        Else
-                            strID = strID & ", " & CStr(Val(sprTransDetails_Sheet1.Cells(RowIndexs(i), 0).Text))
+                        If Val(sprTransDetails_Sheet1.Cells(RowIndexs(i), 19).Value) = 0 Then
+                            If strID = "" Then
+                                strID = CStr(Val(sprTransDetails_Sheet1.Cells(RowIndexs(i), 0).Text))
+                            Else
+                                strID = strID & ", " & CStr(Val(sprTransDetails_Sheet1.Cells(RowIndexs(i), 0).Text))
+                            End If
                         End If
                         If Val(sprTransDetails_Sheet1.Cells(RowIndexs(i), 19).Value) = 0 Then
                             TransactionAmount = 0
@@ -289,6 +292,10 @@ Partial Public Class frm144_NonSalaryNonResidence
     ''' rows.
     ''' </summary>
     Private Sub PrepareChallanForAllRecordToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles PrepareChallanForAllRecordToolStripMenuItem.Click
+        If cboQuarter.SelectedIndex = -1 Or cboReturnType.SelectedIndex = -1 Then
+            MsgBox("First Select the Quarter and ReturnType for which you want to Prepare the Challan", MsgBoxStyle.Information)
+            Exit Sub
+        End If
         If cboSection.Text = "All" Or cboSection.SelectedIndex = -1 Then
             If MsgBox("You have not selected the section for which you want to prepare the challan. Make sure that all the transaction you have selected are of same section and also make sure that deductee type must be same either company or non company" & vbCrLf & "Do you want to continue with All and Multiple Section? (If Yes Selected then Section will be Taken of First Transaction in Challan)", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.No Then
                 Exit Sub
