@@ -181,7 +181,7 @@ Partial Public Class frm144_NonSalaryNonResidence
                     objGetConsolidateFile = New OpenFileDialog()
                     objGetConsolidateFile.Filter = "TDS Consolidated Files (*.tds)| *.tds"
                     objGetConsolidateFile.FilterIndex = 1
-                    objGetConsolidateFile.ShowDialog()
+                    If objGetConsolidateFile.ShowDialog() <> DialogResult.OK Then Exit Sub
                     Dim strConsolidateFilePathGet As String = strSharedFolderPath & "\TDS Consolidate File"
                     If Not Directory.Exists(strConsolidateFilePathGet) Then
                         Directory.CreateDirectory(strConsolidateFilePathGet)
@@ -192,6 +192,7 @@ Partial Public Class frm144_NonSalaryNonResidence
                     End If
                     strConsolidateFilePathGet = strConsolidateFilePathGet & "\" & frmAssesseeIndex.txtTAN.Text & "_" & lblFY.Text.Substring(0, 4) & Microsoft.VisualBasic.Right(lblFY.Text, 2) & "_27Q_" & cboQuarter.Text & ".tds"
                     System.IO.File.Copy(objGetConsolidateFile.FileName, strConsolidateFilePathGet)
+                    strConsolidateFilePath27Q = strConsolidateFilePathGet
                 End If
             Else
                 MsgBox("Please browse the Consolidate File from which you have prepared the Revised TDS Return", MsgBoxStyle.OkOnly)
@@ -199,7 +200,7 @@ Partial Public Class frm144_NonSalaryNonResidence
                 objGetConsolidateFile = New OpenFileDialog()
                 objGetConsolidateFile.Filter = "TDS Consolidated Files (*.tds)| *.tds"
                 objGetConsolidateFile.FilterIndex = 1
-                objGetConsolidateFile.ShowDialog()
+                If objGetConsolidateFile.ShowDialog() <> DialogResult.OK Then Exit Sub
                 Dim strConsolidateFilePathGet As String = strSharedFolderPath & "\TDS Consolidate File"
                 If Not Directory.Exists(strConsolidateFilePathGet) Then
                     Directory.CreateDirectory(strConsolidateFilePathGet)
@@ -228,17 +229,20 @@ Partial Public Class frm144_NonSalaryNonResidence
         objChallanFile.ShowDialog()
         strCINFileName = objChallanFile.FileName
         strCINFilePath = strCINFileName
-        On Error Resume Next
+        If strCINFileName = "" Then Exit Sub
+        On Error GoTo L1
         Dim strNSDLKeyFilePath As String
         Dim objFSO
         objFSO = CreateObject("Scripting.FileSystemObject")
         objFSO.CopyFile(strCINFilePath, Replace(strCopyChallanPath, "\\", "\"))
-        strNSDLKeyFilePath = Microsoft.VisualBasic.Left(strCINFilePath, Len(strCINFilePath) - 20)
+        strNSDLKeyFilePath = Path.GetDirectoryName(strCINFilePath) & "\"
         CopyNSDLCertificate(strNSDLKeyFilePath)
 L0:
         Exit Sub
+L1:
         MsgBox("frm144_NonSalaryNonResidence- ImportChallanFile :" & Err.Description)
-        Resume L0
+        ' A failed copy is reported, and the certificate is still placed.
+        Resume Next
     End Sub
 
 
