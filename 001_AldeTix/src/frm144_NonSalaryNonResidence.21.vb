@@ -48,9 +48,9 @@ Partial Public Class frm144_NonSalaryNonResidence
         End If
 
 
-        ' From here on errors are skipped, so a failing FileOpen or DeleteFile still lets the
-        ' method return True.
-        On Error Resume Next
+        ' From here on an error makes the method return False; only a failing DeleteFile is
+        ' skipped.
+        On Error GoTo L1
         Dim diaSave As SaveFileDialog
 
         diaSave = New SaveFileDialog
@@ -85,14 +85,14 @@ Partial Public Class frm144_NonSalaryNonResidence
             strOutFilePath = Mid(strInFilePath, 1, Len(strInFilePath) - Len(strFileName))
 
             'This will directory name where Output text file and error html name will be same.
-            strOutDirPath = Mid(strInFilePath, 1, Len(strInFilePath) - Len(Strings.Left(strShortName, 3) & strFormNo) - 4)
+            strOutDirPath = Mid(strInFilePath, 1, Len(strInFilePath) - Len(Path.GetFileName(strInFilePath)))
 
             ' btnF10 looks for the 27A PDF in this folder.
             Me.str27APath = strOutDirPath
 
             'Set path for saving Challan PDF File
 
-            strCopyChallanPath = Replace(strOutFilePath, Strings.Left(strShortName, 3) & strFormNo & ".txt", "")
+            strCopyChallanPath = strOutDirPath
 
             ' Opens file number 2 for output, which creates or empties the file. It is not closed
             ' here, so file 2 stays open after this returns.
@@ -106,6 +106,7 @@ Partial Public Class frm144_NonSalaryNonResidence
             OpenSaveDialog = True
 L0:
             Return OpenSaveDialog
+L1:
             OpenSaveDialog = False
             Resume L0
 
@@ -476,8 +477,8 @@ L0:
         FileClose(3)
         lblStatus.Text = "PAN File submitted : Waiting Response..."
 
-        ' When this returns False, nothing is flagged, including PANs already rejected by
-        ' CheckPan, and no result message is shown.
+        ' When this returns False, only PANs already rejected by CheckPan are flagged and no
+        ' result message is shown.
         If ProcessPANNew(False) = True Then
             lblStatus.Text = "PAN File : Response Received"
 
@@ -531,6 +532,7 @@ L0:
                     End If
 
                 End While
+                objStream.Close()
                 ' Writes all added and edited master rows back in one call, using the same query
                 ' that loaded them.
                 UpdateDataSet(strSQC, odt)
@@ -549,6 +551,7 @@ L0:
                     strInvalidPANList = strInvalidPANList + strInvalidPAN
                     System.Windows.Forms.Application.DoEvents() 'added on 15-07-2016 to refresh the lblstatus. lSastatus.refresh is obsolete
                 End While
+                objStreamInvalid.Close()
 
             End If
 
@@ -566,6 +569,15 @@ L0:
                 MsgBox("Invalid PANs are found in your TDS Annexure" & vbCrLf & "Use the PAN Flag Filter to know Invalid PAN Entries", MsgBoxStyle.Critical)
             End If
 
+        Else
+            If strInvalidPANList <> "" Then
+                UpdatePANFlag(strInvalidPANList)
+
+                LoadAllTransaction(False)
+            End If
+            lblStatus.Text = "PAN Verification Response not Received"
+            Me.Cursor = Cursors.Default
+            Exit Sub
         End If
         lblStatus.Text = "PAN Verification Completed"
 
