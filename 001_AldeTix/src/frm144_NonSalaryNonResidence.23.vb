@@ -7,7 +7,7 @@ Partial Public Class frm144_NonSalaryNonResidence
     Inherits System.Windows.Forms.Form
 
     Private Sub DownLoadCINFileIE()
-        On Error Resume Next
+        On Error GoTo err_Renamed
         Dim objIE As SHDocVw.InternetExplorer
         Dim strURL As String
         Dim vntFlags As Long
@@ -64,9 +64,9 @@ Partial Public Class frm144_NonSalaryNonResidence
             If cboReturnType.Text = "Revised" Then
                 If sprChallan_Sheet1.Cells.Get(I, 2).Text <> "" Then
                     If IsDate(sprChallan_Sheet1.Cells.Get(I, 14).Text) = True Then
-                        Dim dtChallanDate As Date = CType(sprChallan_Sheet1.Cells.Get(I, 14).Text, Date).ToString("dd/MM/yyyy")
+                        Dim dtChallanDate As Date = CType(sprChallan_Sheet1.Cells.Get(I, 14).Text, Date)
                         If n = 1 Then
-                            dtFirstChallanDate = dtLastChallanDate.AddYears(-1).ToString("dd/MM/yyyy")
+                            dtFirstChallanDate = dtLastChallanDate.AddYears(-1)
                         End If
 
                         If dtChallanDate > dtLastChallanDate Then
@@ -80,9 +80,9 @@ Partial Public Class frm144_NonSalaryNonResidence
                 End If
             Else
                 If IsDate(sprChallan_Sheet1.Cells.Get(I, 14).Text) = True Then
-                    Dim dtChallanDate As Date = CType(sprChallan_Sheet1.Cells.Get(I, 14).Text, Date).ToString("dd/MM/yyyy")
+                    Dim dtChallanDate As Date = CType(sprChallan_Sheet1.Cells.Get(I, 14).Text, Date)
                     If n = 1 Then
-                        dtFirstChallanDate = dtLastChallanDate.AddYears(-1).ToString("dd/MM/yyyy")
+                        dtFirstChallanDate = dtLastChallanDate.AddYears(-1)
                     End If
 
                     If dtChallanDate > dtLastChallanDate Then
@@ -95,7 +95,7 @@ Partial Public Class frm144_NonSalaryNonResidence
                 End If
             End If
         Next
-        Dim StartDate As String = dtLastChallanDate.AddYears(-1).ToString("dd/MM/yyyy")
+        Dim StartDate As String = If(n = 1, dtLastChallanDate.AddYears(-1), dtFirstChallanDate).ToString("dd/MM/yyyy")
         Dim EndDate As String = dtLastChallanDate.ToString("dd/MM/yyyy")
 
 
