@@ -254,7 +254,7 @@ Partial Public Class frm144_NonSalaryNonResidence
                             txtDeductorName.Text = strDeductorNameAsperTAN
                         End If
                     End If
-                Else
+                ElseIf strDeductorNameAsperTAN <> "" Then
                     ' When the names already match, the field is rewritten in upper case.
                     txtDeductorName.Text = strDeductorNameAsperTAN
                 End If
