@@ -53,7 +53,7 @@ Partial Public Class frm144_NonSalaryNonResidence
             If cboReturnType.Text = "Revised" Then
                 If sprChallan_Sheet1.Cells(intRow, 2).Text <> "" Then
                     If IsDate(sprChallan_Sheet1.Cells(intRow, 14).Text) = True Then
-                        dtCIN = CDate(sprChallan_Sheet1.Cells(intRow, 14).Text).ToString("dd/MM/yyyy")
+                        dtCIN = CDate(sprChallan_Sheet1.Cells(intRow, 14).Text)
                         ' The first dated challan resets dtmin to one year before today. Later
                         ' rows only widen dtmin and dtmax.
                         If cnt = 1 Then
@@ -70,7 +70,7 @@ Partial Public Class frm144_NonSalaryNonResidence
                 End If
             Else
                 If IsDate(sprChallan_Sheet1.Cells(intRow, 14).Text) = True Then
-                    dtCIN = CDate(sprChallan_Sheet1.Cells(intRow, 14).Text).ToString("dd/MM/yyyy")
+                    dtCIN = CDate(sprChallan_Sheet1.Cells(intRow, 14).Text)
                     If cnt = 1 Then
                         dtmin = dtmax.AddYears(-1).ToString("dd/MM/yyyy")
                     End If
@@ -119,6 +119,7 @@ Errghandler:
     Sub EpaymentByChrome()
         If strWebbrowser = "" Then strWebbrowser = "Chrome"
         Dim DFA As New DriverForAutomation(strWebbrowser)
+        Try
         DFA.Navigate("https://onlineservices.tin.egov-nsdl.com/etaxnew/tdsnontds.jsp")
         ' This selects challan 281 on the portal before its fields are filled.
         DFA.PerformScript("sendRequest(281)")
@@ -169,7 +170,9 @@ Errghandler:
         DFA.PerformsendKeysByName("Add_MOBILE", frmAssesseeIndex.txtMobile1.Text)
 
         DFA.PerformsendKeysByName("NaturePayment", EncodeNatureOfPayment(sprChallan_Sheet1.Cells(sprChallan_Sheet1.ActiveRowIndex, 3).Text.ToString))
-        DFA.DisposeForDriver(strWebbrowser)
+        Finally
+            DFA.DisposeForDriver(strWebbrowser)
+        End Try
     End Sub
     Private Sub timFVUZip_Tick(sender As Object, e As EventArgs) Handles timFVUZip.Tick
         ' Errors are ignored so that each tick calls GenerateZIPFile again without a message box.
@@ -305,9 +308,9 @@ Errghandler:
         arrValue(7) = Val(sprChallan_Sheet1.Cells(sprChallan_Sheet1.ActiveRowIndex, 10).Value)
 
         Dim clsITD As New clsITD
-        ' Here the last two digits of the FY label are sent as they are, with no + 1 as in the
-        ' assessment year on the NSDL form.
-        clsITD.loginITD("281", frmAssesseeIndex.txtTAN.Text, frmAssesseeIndex.txtDeductorEfilingOtherFormPassword.Text, Strings.Right(lblFY.Text, 4) & "-" & Val(Strings.Right(lblFY.Text, 2)), arrValue)
+        ' The year argument is the assessment year in the form GetAYIndex reads: lblFY
+        ' "2025-2026" gives "2026-2027".
+        clsITD.loginITD("281", frmAssesseeIndex.txtTAN.Text, frmAssesseeIndex.txtDeductorEfilingOtherFormPassword.Text, Strings.Right(lblFY.Text, 4) & "-" & (Val(Strings.Right(lblFY.Text, 4)) + 1), arrValue)
 
     End Sub
 
