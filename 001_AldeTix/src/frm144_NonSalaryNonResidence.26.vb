@@ -6,13 +6,15 @@ Partial Public Class frm144_NonSalaryNonResidence
 
     Private Sub checkFVUError()
         Dim ObjFVU As System.IO.StreamReader
-        ' Every "fvu" in the output path becomes "txt", including any in folder names. For
+        ' Every "fvu" in the output file name becomes "txt"; folder names are left as they are. For
         ' example, "D:\ret\Q1.fvu" becomes "D:\ret\Q1.txt".
-        Dim filePath As String = Replace(strOutFilePath, "fvu", "txt")
+        Dim filePath As String = strOutFilePath
+        If filePath <> "" Then filePath = Path.Combine(Path.GetDirectoryName(filePath), Replace(Path.GetFileName(filePath), "fvu", "txt"))
         ' Reading the report needs both a path and at least one row in the error sheet. Otherwise
         ' nothing is read or highlighted.
         If filePath <> "" And sprErrorFile_Sheet1.NonEmptyRowCount > 0 Then
             ObjFVU = File.OpenText(filePath)
+            Try
             Dim strErrFVU(100) As String
             Dim Line As String
             While Not ObjFVU.EndOfStream
@@ -69,6 +71,9 @@ Partial Public Class frm144_NonSalaryNonResidence
                 End If
 
             End While
+            Finally
+                ObjFVU.Close()
+            End Try
         End If
     End Sub
 
@@ -99,10 +104,10 @@ Partial Public Class frm144_NonSalaryNonResidence
 
 
     Private Sub cboFVUError_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboFVUError.SelectedIndexChanged
-        ' Index 0 shows only rows whose column 50 is "Y". Index 1 shows every row again.
+        ' Index 0 shows only rows whose column 49 is "Y". Index 1 shows every row again.
         If cboFVUError.SelectedIndex = 0 Then
             For iDetail As Int16 = 0 To sprTransDetails_Sheet1.NonEmptyRowCount - 1
-                If sprTransDetails_Sheet1.Cells(iDetail, 50).Text = "Y" Then
+                If sprTransDetails_Sheet1.Cells(iDetail, 49).Text = "Y" Then
                     sprTransDetails_Sheet1.Rows(iDetail).Visible = True
                 Else
                     sprTransDetails_Sheet1.Rows(iDetail).Visible = False
