@@ -180,6 +180,9 @@ Partial Public Class frm144_NonSalaryNonResidence
 
         End If
 
+        cboChallanID.Items.Clear()
+        cboChallanID.Items.Add("All")
+        cboChallanID.Items.Add("NotPrepared")
         For intRow = 0 To sprChallan_Sheet1.NonEmptyRowCount - 1
             cboChallanID.Items.Add((intRow + 1).ToString)
         Next
