@@ -181,6 +181,7 @@ ErrPart:
 
         strPathName = openFD.FileName
         ObjFileStream = IO.File.OpenText(openFD.FileName)
+        Try
 
         'Create a new DataTable.
         Dim dtImportTDS As New DataTable
@@ -216,11 +217,11 @@ ErrPart:
                 rowImportTDS.Item("Quarter") = cboQuarter.Text
                 rowImportTDS.Item("ReturnType") = cboReturnType.Text
                 rowImportTDS.Item("PAN") = strRow(3).Trim(CChar("""")) 'PAN
-                Select Case strRow(3)
+                Select Case strRow(3).Trim(CChar(""""))
                     Case "PANAPPLIED", "PANINVALID", "PANNOTAVBL", ""
                         rowImportTDS.Item("DeducteeStatus") = ""
                     Case Else
-                        Select Case Mid(strRow(3), 4, 1)
+                        Select Case Mid(strRow(3).Trim(CChar("""")), 4, 1)
                             Case "A"
                                 rowImportTDS.Item("DeducteeStatus") = "AOP" 'Deductee Status
                             Case "B"
@@ -299,7 +300,7 @@ ErrPart:
 
 
                 rowImportTDS.Item("AckNo15CA") = strRow(24).Trim(CChar(""""))
-                rowImportTDS.Item("ReasonForDeduction") = strRow(25).Trim(CChar("""")).Substring(0, 1).Trim
+                rowImportTDS.Item("ReasonForDeduction") = Mid(strRow(25).Trim(CChar("""")), 1, 1).Trim
                 rowImportTDS.Item("CertNo") = strRow(26).Trim(CChar("""")) 'CertNo197
                 rowImportTDS.Item("TDSYesNo") = IIf(strRow(27).Trim(CChar("""")).StartsWith("Y"), "Y", "N") 'TDS as Yes/No
                 rowImportTDS.Item("AmtAfterTDS") = Val(strRow(15)) - Val(strRow(20))
@@ -317,6 +318,9 @@ ErrPart:
 
         lblStatus.Text = "Imported TCS Record :" & dtImportTDS.Rows.Count.ToString
         MsgBox("Imported Successfully. Press F6 to refresh the Transactions", MsgBoxStyle.OkOnly, "Result")
+        Finally
+            ObjFileStream.Close()
+        End Try
     End Sub
 
     Private Sub GetUnknownDeductee()
@@ -399,7 +403,7 @@ ErrPart:
                 drDeducteeMaster.Item("Designation") = ""
                 drDeducteeMaster.Item("JoiningDate") = ""
                 drDeducteeMaster.Item("LeavingDate") = ""
-                drDeducteeMaster.Item("ResStatus") = "Resident"
+                drDeducteeMaster.Item("ResStatus") = "Non-Resident"
                 drDeducteeMaster.Item("FormNo") = "27Q"
                 dtDeducteeMaster.Rows.Add(drDeducteeMaster)
             End If
