@@ -53,6 +53,8 @@ Partial Public Class frm144_NonSalaryNonResidence
 
         Catch ex As Exception
             MessageBox.Show(ex.Message)
+        Finally
+            Me.Cursor = Cursors.Default
         End Try
 
 
