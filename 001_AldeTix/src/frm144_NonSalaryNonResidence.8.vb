@@ -46,6 +46,7 @@ Partial Public Class frm144_NonSalaryNonResidence
             If TaxPro_TDS.blnIsMySql = False Then
 
                 myReader = Connect.GetReader(strSQL)
+                Try
 
                 ' Read returns False when no row has this ID. The whole fill is then skipped and
                 ' the reader is only closed.
@@ -54,7 +55,7 @@ Partial Public Class frm144_NonSalaryNonResidence
                     ' The updation mode is loaded only for a revised return. For any other return
                     ' type the combo keeps its current text.
                     If cboReturnType.Text = "Revised" Then
-                        cboUpdationMode.Text = myReader("UpdationMode")
+                        cboUpdationMode.Text = myReader("UpdationMode").ToString
                     End If
 
                     ' IIf evaluates both of its arguments, so each column is read even when it is
@@ -102,7 +103,7 @@ Partial Public Class frm144_NonSalaryNonResidence
                     ' The stored reason is a single-letter code. The grid shows the code followed
                     ' by its full description, and any code not listed leaves the cell blank. The
                     ' same table is repeated in the other three blocks and must be kept identical.
-                    Select Case myReader("ReasonForDeduction")
+                    Select Case myReader("ReasonForDeduction").ToString
                         Case "A"
                             sprEntry.ActiveSheet.Cells(1, 3).Text = "A-if lower deduction or no deduction is on account of a certificate under section 395(1) and 395(2)."
                         Case "C"
@@ -185,22 +186,25 @@ Partial Public Class frm144_NonSalaryNonResidence
 
                 End If
 
-                ' The reader is closed only after every cell has been filled, because each IIf
-                ' above reads from the open row.
+                Finally
+                ' The reader is closed once the fill ends, whether or not it completed, because
+                ' each IIf above reads from the open row.
                 myReader.Close()
+                End Try
 
             Else
 
                 ' MySQL path, using a MySqlDataReader from Connect.GetReaderMysql. It fills the
                 ' same cells from the same columns as the SQL Server block above.
                 myReadermy = Connect.GetReaderMysql(strSQL)
+                Try
                 ' When no row matches, the grid is left unchanged and only the reader is closed.
                 If myReadermy.Read() Then
 
                     ' As in the SQL Server block, the updation mode is loaded only for a revised
                     ' return.
                     If cboReturnType.Text = "Revised" Then
-                        cboUpdationMode.Text = myReadermy("UpdationMode")
+                        cboUpdationMode.Text = myReadermy("UpdationMode").ToString
                     End If
 
                     sprEntry.ActiveSheet.Cells(0, 7).Text = IIf(IsDBNull(myReadermy("ID")), "", myReadermy("ID"))
@@ -242,7 +246,7 @@ Partial Public Class frm144_NonSalaryNonResidence
 
                     ' This must be the same code-to-text table as the SQL Server block, so a
                     ' record shows the same reason text on either engine.
-                    Select Case myReadermy("ReasonForDeduction")
+                    Select Case myReadermy("ReasonForDeduction").ToString
                         Case "A"
                             sprEntry.ActiveSheet.Cells(1, 3).Text = "A-if lower deduction or no deduction is on account of a certificate under section 395(1) and 395(2)."
                         Case "C"
@@ -313,8 +317,10 @@ Partial Public Class frm144_NonSalaryNonResidence
                     sprEntry.ActiveSheet.Cells(7, 7).Text = IIf(IsDBNull(myReadermy("Branch")), "", myReadermy("Branch"))
 
                 End If
+                Finally
                 ' The reader is closed after the last cell is filled.
                 myReadermy.Close()
+                End Try
 
             End If
 
@@ -325,11 +331,12 @@ Partial Public Class frm144_NonSalaryNonResidence
             If TaxPro_TDS.blnIsMySql = False Then
 
                 myReader = Connect.GetReader(strSQL)
+                Try
 
                 ' With no matching row, nothing is filled.
                 If myReader.Read = True Then
                     If cboReturnType.Text = "Revised" Then
-                        cboUpdationMode.Text = myReader("UpdationMode")
+                        cboUpdationMode.Text = myReader("UpdationMode").ToString
                     End If
 
 
@@ -370,7 +377,7 @@ Partial Public Class frm144_NonSalaryNonResidence
                     sprEntry.ActiveSheet.Cells(2, 5).Text = IIf(IsDBNull(myReader("Country")), "", myReader("Country"))
 
                     ' This repeats the reason-code table used in the other blocks.
-                    Select Case myReader("ReasonForDeduction")
+                    Select Case myReader("ReasonForDeduction").ToString
                         Case "A"
                             sprEntry.ActiveSheet.Cells(1, 3).Text = "A-if lower deduction or no deduction is on account of a certificate under section 395(1) and 395(2)."
                         Case "C"
@@ -438,20 +445,23 @@ Partial Public Class frm144_NonSalaryNonResidence
                     sprEntry.ActiveSheet.Cells(7, 7).Text = IIf(IsDBNull(myReader("Branch")), "", myReader("Branch"))
 
                 End If
+                Finally
                 ' The reader is closed once the fill is done, or straight away when no row
                 ' matched.
                 myReader.Close()
+                End Try
 
             Else
 
                 ' MySQL path for the visible-column case. It fills the same cells as every other
                 ' block.
                 myReadermy = Connect.GetReaderMysql(strSQL)
+                Try
 
                 If myReadermy.Read() Then
 
                     If cboReturnType.Text = "Revised" Then
-                        cboUpdationMode.Text = myReadermy("UpdationMode")
+                        cboUpdationMode.Text = myReadermy("UpdationMode").ToString
                     End If
 
 
@@ -492,7 +502,7 @@ Partial Public Class frm144_NonSalaryNonResidence
                     sprEntry.ActiveSheet.Cells(2, 5).Text = IIf(IsDBNull(myReadermy("Country")), "", myReadermy("Country"))
 
                     ' This repeats the reason-code table used in the other blocks.
-                    Select Case myReadermy("ReasonForDeduction")
+                    Select Case myReadermy("ReasonForDeduction").ToString
                         Case "A"
                             sprEntry.ActiveSheet.Cells(1, 3).Text = "A-if lower deduction or no deduction is on account of a certificate under section 395(1) and 395(2)."
                         Case "C"
@@ -560,8 +570,10 @@ Partial Public Class frm144_NonSalaryNonResidence
                     sprEntry.ActiveSheet.Cells(7, 7).Text = IIf(IsDBNull(myReadermy("Branch")), "", myReadermy("Branch"))
 
                 End If
+                Finally
                 ' The reader is closed after filling, or straight away when no row matched.
                 myReadermy.Close()
+                End Try
 
             End If
         End If
