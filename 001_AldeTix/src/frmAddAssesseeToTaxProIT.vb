@@ -44,7 +44,7 @@ L1:
         If rowcnt.HasRows = False Then
             rowcnt.Close()
             cmd1 = Nothing
-            Exit Sub
+            GoTo L0
         End If
         rowcnt.Close()
         cmd1 = Nothing
@@ -196,6 +196,8 @@ L1:
         daTPIT.Update(dtTPIT)
 
 L0:
+        If cnMaster IsNot Nothing Then cnMaster.Dispose()
+        If cnTPIT IsNot Nothing Then cnTPIT.Dispose()
         Exit Sub
 L1:
         MsgBox("Error at frmAddAssesseeToTaxProIT : AddAssesseeToTaxProIT" & vbCrLf & Err.Description, vbInformation)
