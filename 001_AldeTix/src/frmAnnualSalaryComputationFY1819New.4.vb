@@ -374,7 +374,7 @@ Partial Public Class frmAnnualSalaryComputationFY1819New
         sprEntry_Sheet1.Cells(2, 5).Text = ""
         sprEntry_Sheet1.Cells(4, 5).Text = ""
         sprEntry_Sheet1.Cells(5, 5).Text = ""
-        sprEntry_Sheet1.Cells(8, 5).Text = "N0"
+        sprEntry_Sheet1.Cells(8, 5).Text = "No"
         sprEntry_Sheet1.Cells(9, 5).Text = ""
         sprEntry_Sheet1.Cells(10, 5).Text = ""
         sprEntry_Sheet1.Cells(11, 5).Text = ""
