@@ -124,30 +124,30 @@ Partial Public Class frmAnnualSalaryComputationFY1819New
         If MstrPanStatus = "PANAPPLIED" Or MstrPanStatus = "" Or MstrPanStatus = "PANINVALID" Or MstrPanStatus = "PANNOTAVBL" Then
             'This is added on 26 May 2021 as per Income Tax until Financial Year 2021-2022
             'If 20% of taxable income is greater than calculated tax then 20% of the taxable income should be consideered - START
-            If MstrResidentialStatus = "O" And MdeTaxIncome > 500000 Then
+            If MstrResidentialStatus = "O" Then
                 Dim FlatTaxableIncome As Double
                 ' Example: income 600,000 gives a flat amount of 120,000.
                 FlatTaxableIncome = MdeTaxIncome * 0.2
                 ' The flat amount only replaces a lower tax; a higher slab tax stays as it is.
-                If MdeNetTaxAmount < FlatTaxableIncome Then
+                If MdeTaxIncome > 500000 And MdeNetTaxAmount < FlatTaxableIncome Then
                     MdeNetTaxAmount = FlatTaxableIncome
                     DefaultTaxAmount = FlatTaxableIncome
                     ' The flat amount replaces the slab tax, so no rebate is shown against it.
                     EnableRebate = 0
                     flatTaxApplied = True
                 End If
-            ElseIf MstrResidentialStatus = "S" And MdeTaxIncome > 300000 Then
+            ElseIf MstrResidentialStatus = "S" Then
                 Dim FlatTaxableIncome As Double
                 FlatTaxableIncome = MdeTaxIncome * 0.2
-                If MdeNetTaxAmount < FlatTaxableIncome Then
+                If MdeTaxIncome > 300000 And MdeNetTaxAmount < FlatTaxableIncome Then
                     MdeNetTaxAmount = FlatTaxableIncome
                     DefaultTaxAmount = FlatTaxableIncome
                     flatTaxApplied = True
                     EnableRebate = 0
                 End If
             Else
-                ' Also reached by "O" up to 500,000 and "S" up to 300,000, so the 250,000 test
-                ' then applies to them as well.
+                ' Reached only by statuses other than "O" and "S", to which the 250,000 test
+                ' applies.
                 If MdeTaxIncome > 250000 Then
                     Dim FlatTaxableIncome As Double
                     FlatTaxableIncome = MdeTaxIncome * 0.2
