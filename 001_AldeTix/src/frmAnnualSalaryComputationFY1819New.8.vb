@@ -185,11 +185,23 @@ Partial Public Class frmAnnualSalaryComputationFY1819New
             Dim lngID, lngAddID As Long
             Dim strSQL, strTableName As String
             lngAddID = 0 : lngID = 0
+            Dim lstRows As New List(Of Integer)
+            Dim intRow As Integer
 
             For intCtr = 0 To sprTransDetails_Sheet1.SelectionCount - 1
+                With sprTransDetails_Sheet1.GetSelection(intCtr)
+                    For intRow = .Row To .Row + .RowCount - 1
+                        If Not lstRows.Contains(intRow) Then lstRows.Add(intRow)
+                    Next
+                End With
+            Next
+            lstRows.Sort()
+            lstRows.Reverse()
+
+            For Each intRow In lstRows
                 ' Val turns a blank or non-numeric ID cell into 0, so such rows are skipped and
                 ' stay in the grid.
-                lngID = Val(sprTransDetails_Sheet1.Cells(sprTransDetails_Sheet1.GetSelection(intCtr).Row, 0).Value)
+                lngID = Val(sprTransDetails_Sheet1.Cells(intRow, 0).Value)
                 If lngID > 0 Then
                     If blnIsMySql = False Then
                         ' The salary row is removed together with its ChapVI and UnderSection10
@@ -216,7 +228,7 @@ Partial Public Class frmAnnualSalaryComputationFY1819New
                         strSQL = "Delete From `" & strTableName & "` Where SalaryID=" & lngID
                         Call Connect.RunSql(strSQL)
                     End If
-                    sprTransDetails_Sheet1.RemoveRows(sprTransDetails_Sheet1.GetSelection(intCtr).Row, 1)
+                    sprTransDetails_Sheet1.RemoveRows(intRow, 1)
                 End If
             Next
 
@@ -334,15 +346,23 @@ Partial Public Class frmAnnualSalaryComputationFY1819New
                     If strID <> "" Then
                         Dim p_strQtrTDSTransactionTableName As String = "[" & "TDS_AnnualSalaryTDSTransactionNew_" & strTaxYear & "]"
                         Dim p_strDeducteeMasterTableName As String = "TDS_DeducteeDetails"
-                        ' This is SQL Server's UPDATE ... FROM join form with a bracketed table
-                        ' name. PAN is copied from the 24Q deductee-master row whose DeducteeName
-                        ' equals the EmployeeName under the same assessee. Rows with no matching
-                        ' master name keep their current PAN.
-                        strSQL = "Update " & p_strQtrTDSTransactionTableName & " Set " & p_strQtrTDSTransactionTableName & ".PAN =" & p_strDeducteeMasterTableName & ".PAN " & _
-                                 "From " & p_strDeducteeMasterTableName &
-                                 " Where " & p_strQtrTDSTransactionTableName & ".EmployeeName = " & p_strDeducteeMasterTableName & ".DeducteeName  " &
-                                 " and " & p_strQtrTDSTransactionTableName & ".AssesseeNo = " & p_strDeducteeMasterTableName & ".AssesseeNo   " &
-                                 "And " & p_strDeducteeMasterTableName & ".FormNo ='24Q'  " & " And " & p_strQtrTDSTransactionTableName & ".AssesseeNo =" & lblAssesseeNo.Text & " And " & p_strQtrTDSTransactionTableName & ".ID IN(" & ToIdList(strID) & ")"
+                        ' On SQL Server this is the UPDATE ... FROM join form with a bracketed table
+                        ' name; MySQL uses its multi-table UPDATE form. PAN is copied from the 24Q
+                        ' deductee-master row whose DeducteeName equals the EmployeeName under the
+                        ' same assessee. Rows with no matching master name keep their current PAN.
+                        If blnIsMySql = False Then
+                            strSQL = "Update " & p_strQtrTDSTransactionTableName & " Set " & p_strQtrTDSTransactionTableName & ".PAN =" & p_strDeducteeMasterTableName & ".PAN " & _
+                                     "From " & p_strDeducteeMasterTableName &
+                                     " Where " & p_strQtrTDSTransactionTableName & ".EmployeeName = " & p_strDeducteeMasterTableName & ".DeducteeName  " &
+                                     " and " & p_strQtrTDSTransactionTableName & ".AssesseeNo = " & p_strDeducteeMasterTableName & ".AssesseeNo   " &
+                                     "And " & p_strDeducteeMasterTableName & ".FormNo ='24Q'  " & " And " & p_strQtrTDSTransactionTableName & ".AssesseeNo =" & lblAssesseeNo.Text & " And " & p_strQtrTDSTransactionTableName & ".ID IN(" & ToIdList(strID) & ")"
+                        Else
+                            p_strQtrTDSTransactionTableName = "`" & "TDS_AnnualSalaryTDSTransactionNew_" & strTaxYear & "`"
+                            strSQL = "Update " & p_strQtrTDSTransactionTableName & ", " & p_strDeducteeMasterTableName & " Set " & p_strQtrTDSTransactionTableName & ".PAN =" & p_strDeducteeMasterTableName & ".PAN " &
+                                     " Where " & p_strQtrTDSTransactionTableName & ".EmployeeName = " & p_strDeducteeMasterTableName & ".DeducteeName  " &
+                                     " and " & p_strQtrTDSTransactionTableName & ".AssesseeNo = " & p_strDeducteeMasterTableName & ".AssesseeNo   " &
+                                     "And " & p_strDeducteeMasterTableName & ".FormNo ='24Q'  " & " And " & p_strQtrTDSTransactionTableName & ".AssesseeNo =" & lblAssesseeNo.Text & " And " & p_strQtrTDSTransactionTableName & ".ID IN(" & ToIdList(strID) & ")"
+                        End If
                         Call Connect.RunSql(strSQL)
                     End If
                 End If
@@ -406,11 +426,19 @@ Partial Public Class frmAnnualSalaryComputationFY1819New
                 If strID <> "" Then
                     Dim p_strQtrTDSTransactionTableName As String = "[" & "TDS_AnnualSalaryTDSTransactionNew_" & strTaxYear & "]"
                     Dim p_strDeducteeMasterTableName As String = "TDS_DeducteeDetails"
-                    strSQL = "Update " & p_strQtrTDSTransactionTableName & " Set " & p_strQtrTDSTransactionTableName & ".PAN =" & p_strDeducteeMasterTableName & ".PAN " &
-                             "From " & p_strDeducteeMasterTableName &
-                             " Where " & p_strQtrTDSTransactionTableName & ".EmployeeName = " & p_strDeducteeMasterTableName & ".DeducteeName  " &
-                             " and " & p_strQtrTDSTransactionTableName & ".AssesseeNo = " & p_strDeducteeMasterTableName & ".AssesseeNo   " &
-                             "And " & p_strDeducteeMasterTableName & ".FormNo ='24Q'  " & " And " & p_strQtrTDSTransactionTableName & ".AssesseeNo =" & lblAssesseeNo.Text & " And " & p_strQtrTDSTransactionTableName & ".ID IN(" & ToIdList(strID) & ")"
+                    If blnIsMySql = False Then
+                        strSQL = "Update " & p_strQtrTDSTransactionTableName & " Set " & p_strQtrTDSTransactionTableName & ".PAN =" & p_strDeducteeMasterTableName & ".PAN " &
+                                 "From " & p_strDeducteeMasterTableName &
+                                 " Where " & p_strQtrTDSTransactionTableName & ".EmployeeName = " & p_strDeducteeMasterTableName & ".DeducteeName  " &
+                                 " and " & p_strQtrTDSTransactionTableName & ".AssesseeNo = " & p_strDeducteeMasterTableName & ".AssesseeNo   " &
+                                 "And " & p_strDeducteeMasterTableName & ".FormNo ='24Q'  " & " And " & p_strQtrTDSTransactionTableName & ".AssesseeNo =" & lblAssesseeNo.Text & " And " & p_strQtrTDSTransactionTableName & ".ID IN(" & ToIdList(strID) & ")"
+                    Else
+                        p_strQtrTDSTransactionTableName = "`" & "TDS_AnnualSalaryTDSTransactionNew_" & strTaxYear & "`"
+                        strSQL = "Update " & p_strQtrTDSTransactionTableName & ", " & p_strDeducteeMasterTableName & " Set " & p_strQtrTDSTransactionTableName & ".PAN =" & p_strDeducteeMasterTableName & ".PAN " &
+                                 " Where " & p_strQtrTDSTransactionTableName & ".EmployeeName = " & p_strDeducteeMasterTableName & ".DeducteeName  " &
+                                 " and " & p_strQtrTDSTransactionTableName & ".AssesseeNo = " & p_strDeducteeMasterTableName & ".AssesseeNo   " &
+                                 "And " & p_strDeducteeMasterTableName & ".FormNo ='24Q'  " & " And " & p_strQtrTDSTransactionTableName & ".AssesseeNo =" & lblAssesseeNo.Text & " And " & p_strQtrTDSTransactionTableName & ".ID IN(" & ToIdList(strID) & ")"
+                    End If
                     Call Connect.RunSql(strSQL)
                 End If
             End If
