@@ -290,7 +290,7 @@ L0:
                     Case 10
                         cboSQLServerType.Text = "SQL Server 2008"
                         lblSQLVersion.Text = "SQL 2008"
-                    Case 12
+                    Case 11
                         cboSQLServerType.Text = "SQL Server 2012"
                         lblSQLVersion.Text = "SQL 2012"
                 End Select
@@ -363,7 +363,7 @@ L0:
 
     Private Sub Button3_Click(sender As System.Object, e As EventArgs) Handles btnTestConnection.Click
         On Error GoTo L1
-        Dim SqlCon As SqlClient.SqlConnection
+        Dim SqlCon As SqlClient.SqlConnection = Nothing
 
         ' Only the password is checked here. A blank user ID makes MakeConnectionString leave the
         ' previous text in txtConnectionString.
@@ -397,6 +397,7 @@ L1:
         Resume L0
 
 L0:
+        If SqlCon IsNot Nothing Then SqlCon.Dispose()
 
     End Sub
 
