@@ -318,8 +318,12 @@ Partial Public Class frmApplicationSetting
             cmd.ExecuteNonQuery()
             cmd = Nothing
 
+            Cn.Close()
+
             MsgBox("Database Created Successfully")
         Else
+            sdr.Close()
+            Cn.Close()
             MsgBox("GalreRenTDS Database Already Exist on Server")
 
         End If
@@ -329,7 +333,7 @@ Partial Public Class frmApplicationSetting
         Exit Sub
 L1:
         MsgBox("Error at btnCreateDatabaseList_Click : " & Err.Description)
-        Resume Next
+        Exit Sub
     End Sub
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
@@ -384,24 +388,28 @@ L1:
         Else
             If (Trim(txtServerNameWithInstance.Text) = "" Or cboAuthenticationMode.SelectedIndex = -1) Then
                 MsgBox("Please Specify Server Name with Instance & Authentication Mode.", MsgBoxStyle.Information)
+                Me.Cursor = Cursors.Default
                 Exit Sub
             End If
 
             If (cboAuthenticationMode.SelectedIndex = 1) Then
                 If (Trim(txtUserID.Text) = "" Or Trim(txtPassword.Text) = "") Then
                     MsgBox("In SQL Server Authentication Mode you need to specify User ID. & Password.", MsgBoxStyle.Information)
+                    Me.Cursor = Cursors.Default
                     Exit Sub
                 End If
             End If
 
             If cboAuthenticationMode.Text = "" Then
                 MsgBox("Please provide the Authentication Mode", MsgBoxStyle.Information)
+                Me.Cursor = Cursors.Default
                 Exit Sub
             End If
 
             If txtMachineName.Text = "" Then
                 MsgBox("Please provide the Machine Name for Licensing of Software", MsgBoxStyle.Information)
                 txtMachineName.Focus()
+                Me.Cursor = Cursors.Default
 
                 Exit Sub
             End If
@@ -535,7 +543,7 @@ L1:
             GalreRenClient_Installation = True
         End If
         Dim FolderDialog As New FolderBrowserDialog
-        FolderDialog.ShowDialog()
+        If FolderDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
         If (FolderDialog.SelectedPath.Contains(":\") And Not GalreRenClient_Installation) And GalreRenServer_Installation Then
             txtSharedPath.Text = FolderDialog.SelectedPath
             txtSharedPath.Text = FolderDialog.SelectedPath.ToString.Replace(FolderDialog.SelectedPath.ToString.Substring(0, 3), "\\" & SystemInformation.ComputerName.ToString & "\")
