@@ -31,8 +31,24 @@ Public Class ExitTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The main window's Exit with the backup accepted starts the backup tool and ends; the tool is
+    ''' not beside the program here.
+    ''' </summary>
+    <Fact>
+    Public Sub MenuExit_WithTheBackupAcceptedAndNoBackupTool_EndsTheProgram()
+        ClientListExit_EndsTheProgramWhicheverTheAnswerToTheBackupOffer("Menu")
+    End Sub
+
     Public Shared Sub Main(args As String())
         Program.Start()
+        If args(0) = "Menu" Then
+            ' Yes to close, Yes to the backup offer.
+            Ui.Answers.Enqueue(DialogResult.Yes)
+            Ui.Answers.Enqueue(DialogResult.Yes)
+            Ui.Run(Sub() Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "ExitToolStripMenuItem").PerformClick(), 60)
+            Return
+        End If
         ' Yes is followed by the offer to change the backup path (No: the path already set is used).
         Ui.Answers.Enqueue(If(args(0) = "Yes", DialogResult.Yes, DialogResult.No))
         Ui.Answers.Enqueue(DialogResult.No)
