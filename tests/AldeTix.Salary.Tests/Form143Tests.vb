@@ -83,4 +83,30 @@ Public Class Form143Tests
         Assert.Empty(Ui.Messages)
         Deductor.CloseChildren()
     End Sub
+
+    ' A collectee without a PAN (PANNOTAVBL) is collected at the 5 percent higher rate, not at
+    ' the section's own rate.
+    <Fact>
+    Public Sub NatureOfPayment_WithoutPAN_GivesHigherRate()
+        Deductor.Selected()
+        Ui.Messages.Clear()
+        Dim cells = Ui.Run(Function()
+                               Click(Ctl(Of Label)(DefaultForm("frmAssesseeIndex"), "lbl27EQ1"))
+                               Dim f = Child("frm143_NonSalaryTCS")
+                               Dim spread = Field(Of FarPoint.Win.Spread.FpSpread)(f, "sprEntry")
+                               Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprEntry_Sheet1")
+                               sheet.Cells(4, 5).Value = "PANNOTAVBL"
+                               sheet.Cells(5, 1).Value = 100000
+                               spread.Focus()
+                               sheet.SetActiveCell(3, 1)
+                               spread.GetType().GetMethod("StartEditing", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(spread, New Object() {Nothing})
+                               Dim combo = spread.Controls.OfType(Of ComboBox)().Single()
+                               Dim items = combo.Items.Cast(Of Object)().Select(Function(i) CStr(i)).ToList()
+                               combo.SelectedIndex = items.FindIndex(Function(i) i.StartsWith("1068"))
+                               Return {sheet.Cells(5, 7).Text, CStr(Val(sheet.Cells(6, 1).Value)), CStr(Val(sheet.Cells(3, 3).Value))}
+                           End Function)
+        Assert.Equal({"1068", "5", "5000"}, cells)
+        Assert.Empty(Ui.Messages)
+        Deductor.CloseChildren()
+    End Sub
 End Class
