@@ -37,6 +37,50 @@ Public Class Form138Tests
         Deductor.CloseChildren()
     End Sub
 
+    ' A PAN corrected in the deductee master reaches the employee's saved row when the PAN is
+    ' updated from the master by name for all rows.
+    <Fact>
+    Public Sub PanUpdatedFromDeducteeMaster_ReachesSavedRow()
+        Dim no = EnterRow("AAAPE1234E", "30/04/2026")
+        Sql("Delete From TDS_DeducteeDetails Where AssesseeNo=" & no & " And FormNo='24Q'")
+        Ui.Run(Sub()
+                   Dim f = Child("frm138_SalaryTDSComputation")
+                   Click(Ctl(Of PictureBox)(f, "picMaster"))
+                   Ctl(Of TextBox)(f, "txtName").Text = "EMPLOYEE ONE"
+                   Ctl(Of TextBox)(f, "txtDeducteePAN").Text = "AAAPE5678F"
+                   Ctl(Of Button)(f, "btnSaveDeductee").PerformClick()
+                   Field(Of ToolStripMenuItem)(f, "UpdatePANAndStatusFromNameFromDeducteeMasterForAllTransactionToolStripMenuItem").PerformClick()
+               End Sub)
+        Assert.Equal("AAAPE5678F", CStr(Sql("Select PAN From " & Table & " Where AssesseeNo=" & no)))
+        Deductor.CloseChildren()
+    End Sub
+
+    ' A row saved under a branch typed with an apostrophe is listed again under that branch.
+    <Fact>
+    Public Sub RowOfBranchWithApostrophe_IsListed()
+        Dim no = EnterRow("AAAPE1234E", "30/04/2026")
+        Dim listed = Ui.Run(Function()
+                                Dim f = Child("frm138_SalaryTDSComputation")
+                                Ctl(Of ComboBox)(f, "cboBranch").Text = "ST. MARY'S ROAD"
+                                Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprEntry_Sheet1")
+                                sheet.Cells(2, 1).Value = "EMPLOYEE TWO"
+                                sheet.Cells(2, 5).Value = "AAAPE5678F"
+                                sheet.Cells(0, 1).Value = "30/04/2026"
+                                sheet.Cells(1, 1).Value = "30/04/2026"
+                                sheet.Cells(5, 1).Value = 60000
+                                sheet.Cells(1, 3).Value = 3000
+                                f.GetType().GetMethod("sprEntry_EditChange", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {Nothing, New FarPoint.Win.Spread.EditorNotifyEventArgs(1, 3)})
+                                sheet.Cells(6, 3).Value = "Yes"
+                                Ctl(Of Button)(f, "btnF5").PerformClick()
+                                Dim list = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprTransDetails_Sheet1")
+                                Return Enumerable.Range(0, list.RowCount).Select(Function(r) list.Cells(r, 2).Text).ToArray()
+                            End Function)
+        Assert.Empty(Ui.Messages)
+        Assert.Equal("ST. MARY'S ROAD", CStr(Sql("Select Branch From " & Table & " Where AssesseeNo=" & no & " And EmployeeName='EMPLOYEE TWO'")))
+        Assert.Equal({"EMPLOYEE TWO"}, listed)
+        Deductor.CloseChildren()
+    End Sub
+
     ' A challan prepared for all records is a Form 138 challan: the form's challan list and the
     ' challan report show it, the salary row's tax with its cess counted as used, nothing left.
     <Fact>
