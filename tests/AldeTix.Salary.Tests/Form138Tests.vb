@@ -111,4 +111,21 @@ Public Class Form138Tests
         Assert.Equal(0L, CLng(Sql("Select Count(*) From " & Table & " Where AssesseeNo=" & no)))
         Deductor.CloseChildren()
     End Sub
+
+    ' Loading all quarters' challans (quarter All, challan menu) lists each challan once, after
+    ' the list's fixed All and NotPrepared entries, however often it is done.
+    <Fact>
+    Public Sub AllQuartersChallans_AreListedOnce()
+        EnterRow("AAAPE1234E", "30/04/2026")
+        Dim items = Ui.Run(Function()
+                               Dim f = Child("frm138_SalaryTDSComputation")
+                               Challans.Enter(f, "192", 5000, "07/05/2026")
+                               Ctl(Of ComboBox)(f, "cboQuarter").Text = "All"
+                               Field(Of ToolStripMenuItem)(f, "LoadAllQuaterChallanToolStripMenuItem").PerformClick()
+                               Field(Of ToolStripMenuItem)(f, "LoadAllQuaterChallanToolStripMenuItem").PerformClick()
+                               Return Ctl(Of ComboBox)(f, "cboChallanID").Items.Cast(Of Object)().Select(Function(o) CStr(o)).ToArray()
+                           End Function)
+        Assert.Equal({"All", "NotPrepared", "1"}, items)
+        Deductor.CloseChildren()
+    End Sub
 End Class
