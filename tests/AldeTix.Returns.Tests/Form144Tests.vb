@@ -1,6 +1,7 @@
 ' Form 144 (27Q) non-resident return: choosing a deductee in the entry grid's list fills the
 ' cells that depend on it from the deductee master; a row typed into the grid is saved to the
-' year's table, and a row without an amount gets the form's message.
+' year's table, and a row without an amount gets the form's message; a paid row in a selection
+' for a new challan keeps its challan.
 Public Class Form144Tests
     <Fact>
     Public Sub ChoosingADeductee_FillsItsDetails()
@@ -96,6 +97,27 @@ Public Class Form144Tests
         Dim no = EnterRow(Nothing)
         Assert.Equal({"Please give Amount Paid or Credited before Saving the Transaction"}, Ui.Messages)
         Assert.Equal(0L, CLng(Sql("Select Count(*) From " & Table & " Where AssesseeNo=" & no)))
+        Deductor.CloseChildren()
+    End Sub
+
+    <Fact>
+    Public Sub ChallanForASelectedPaidRow_LeavesItWithItsChallan()
+        Dim no = Deductor.Selected()
+        Sql("Delete From " & Table & " Where AssesseeNo=" & no)
+        Sql("Delete From TDS_ComputationChallan Where AssesseeNo=" & no)
+        Dim f = Returns.Form144("lbl27Q1", "20/06/2026", 250000, 5000)
+        Returns.PrepareChallan(f)
+        Dim paid = CLng(Sql("Select TagedChallanID From " & Table & " Where AssesseeNo=" & no))
+        ' The paid row is clicked in the transaction list and a challan prepared for the selection
+        ' (the warnings answered Yes: a nil challan).
+        Ui.Run(Sub()
+                   Dim spread = Field(Of FarPoint.Win.Spread.FpSpread)(f, "sprTransDetails")
+                   Dim rect = CType(spread.GetType().GetMethod("CellRect", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(spread, New Object() {0, 2}), Drawing.Rectangle)
+                   GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(spread, New Object() {New MouseEventArgs(MouseButtons.Left, 1, rect.X + 3, rect.Y + 3, 0)})
+               End Sub)
+        Returns.PrepareChallan(f, "PrepareChallanForSelectedRecordToolStripMenuItem")
+        Assert.Equal(2L, CLng(Sql("Select Count(*) From TDS_ComputationChallan Where AssesseeNo=" & no)))
+        Assert.Equal(paid, CLng(Sql("Select TagedChallanID From " & Table & " Where AssesseeNo=" & no)))
         Deductor.CloseChildren()
     End Sub
 End Class

@@ -51,8 +51,8 @@ Public Module Returns
                       End Function)
     End Function
 
-    ''' <summary>Prepares one challan for the rows not yet paid; the date it asks for is left at today's.</summary>
-    Public Sub PrepareChallan(f As Form)
+    ''' <summary>Prepares one challan for the rows not yet paid (or, with the menu item given, for the selected ones); the date it asks for is left at today's.</summary>
+    Public Sub PrepareChallan(f As Form, Optional menu As String = "PrepareChallanForAllRecordToolStripMenuItem")
         Dim inner = Ui.DialogHandler
         Ui.DialogHandler = Function(d As Form)
                                ' The input box is the one form the program shows without a name.
@@ -60,7 +60,7 @@ Public Module Returns
                                Return inner(d)
                            End Function
         Try
-            Ui.Run(Sub() Field(Of ToolStripMenuItem)(f, "PrepareChallanForAllRecordToolStripMenuItem").PerformClick())
+            Ui.Run(Sub() Field(Of ToolStripMenuItem)(f, menu).PerformClick())
         Finally
             Ui.DialogHandler = inner
         End Try
