@@ -48,6 +48,32 @@ Public Class SalaryAnnexureTests
         Deductor.CloseChildren()
     End Sub
 
+    ' Without a PAN the tax is at least 20% of the income, but under the old regime only above
+    ' the exemption limit of the employee's category: 3 lakh for a senior, 5 lakh for a super
+    ' senior citizen; below it the tax stays nil.
+    <Theory>
+    <InlineData("S-Senior Citizon", 330000)>
+    <InlineData("O-Super Senior Citizen", 500000)>
+    Public Sub TaxWithoutPan_StaysNilUpToTheSeniorExemptionLimit(category As String, salary As Double)
+        Deductor.Selected()
+        Ui.Messages.Clear()
+        Dim figures = Ui.Run(Function()
+                                 Click(Ctl(Of Label)(DefaultForm("frmAssesseeIndex"), "lbl24Q4"))
+                                 Ctl(Of Button)(Child("frm138_SalaryTDSComputation"), "btnSalaryAnnexure").PerformClick()
+                                 Dim f = Child("frmAnnualSalaryComputationFY1819New")
+                                 Ctl(Of CheckBox)(f, "ChkOldRegime").Checked = True
+                                 Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprEntry_Sheet1")
+                                 sheet.Cells(0, 1).Value = "EMPLOYEE FIVE"
+                                 sheet.Cells(1, 1).Value = category
+                                 sheet.Cells(2, 1).Value = ""
+                                 sheet.Cells(6, 1).Value = salary
+                                 Return {sheet.Cells(13, 3).Value, sheet.Cells(14, 3).Value, sheet.Cells(3, 5).Value}.Select(Function(v) CDbl(v)).ToArray()
+                             End Function)
+        Assert.Equal({salary - 50000, 0.0, 0.0}, figures)
+        Assert.Empty(Ui.Messages)
+        Deductor.CloseChildren()
+    End Sub
+
     ' The investment details (F8) list the saved employee; the 80CCE details entered for the
     ' employee are saved for the year.
     <Fact>
