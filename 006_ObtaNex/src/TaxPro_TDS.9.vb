@@ -399,13 +399,14 @@ ERR_Handler:
             ds.Dispose()
         End If
 
-        ' Choosing Yes only launches the backup tool without waiting. The backup below still runs
-        ' with the path read above.
+        ' Choosing Yes only launches the backup tool without waiting and leaves without taking a
+        ' backup here.
         If ShowDialogMSG("Do you want to Change Backup Path") = Windows.Forms.DialogResult.Yes Then
 
             If System.IO.File.Exists(System.Windows.Forms.Application.StartupPath & "\VelteLor.exe") = True Then
                 VB.Shell(System.Windows.Forms.Application.StartupPath & "\VelteLor.exe BackUp", AppWinStyle.NormalFocus, False)
             End If
+            Return
 
         Else
             If System.IO.Directory.Exists(strBackUpPath) = False Then
