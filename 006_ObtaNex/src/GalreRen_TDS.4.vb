@@ -58,7 +58,7 @@ Partial Module GalreRen_TDS
                 strStateIndex = 18
             Case "LADAKH"
                 strStateIndex = 19
-            Case "LAKHSWADEEP"
+            Case "LAKHSWADEEP", "LAKSHADWEEP"
                 strStateIndex = 20
             Case "MADHYA PRADESH", "MADHYAPRADESH"
                 strStateIndex = 21
@@ -143,7 +143,7 @@ Partial Module GalreRen_TDS
                 strStateCode = "15"
             Case "KERALA"
                 strStateCode = "16"
-            Case "LAKHSWADEEP"
+            Case "LAKHSWADEEP", "LAKSHADWEEP"
                 strStateCode = "17"
             Case "MADHYA PRADESH"
                 strStateCode = "18"
