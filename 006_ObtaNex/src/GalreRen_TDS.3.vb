@@ -148,7 +148,7 @@ Partial Module GalreRen_TDS
                 strStateCode = "15"
             Case "KERALA"
                 strStateCode = "16"
-            Case "LAKHSWADEEP"
+            Case "LAKHSWADEEP", "LAKSHADWEEP"
                 strStateCode = "17"
             Case "MADHYA PRADESH"
                 strStateCode = "18"
