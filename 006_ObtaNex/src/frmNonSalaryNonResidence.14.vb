@@ -90,7 +90,7 @@ Partial Public Class frmNonSalaryNonResidence
                     drow("JoiningDate") = ""
                     drow("LeavingDate") = ""
                     drow("Branch") = ""
-                    drow("ResStatus") = "Resident"
+                    drow("ResStatus") = "Non-Resident"
                     ' A NULL PANFlag counts as "", so only an explicit "Y" marks the PAN as
                     ' verified.
                     If Microsoft.VisualBasic.IIf(IsDBNull(drd("PANFlag")) = True, "", drd("PANFlag")) = "Y" Then
@@ -152,7 +152,7 @@ Partial Public Class frmNonSalaryNonResidence
                     drow("JoiningDate") = ""
                     drow("LeavingDate") = ""
                     drow("Branch") = ""
-                    drow("ResStatus") = "Resident"
+                    drow("ResStatus") = "Non-Resident"
                     If Microsoft.VisualBasic.IIf(IsDBNull(drd("PANFlag")) = True, "", drd("PANFlag")) = "Y" Then
                         drow("PANVerified") = 1
                     Else
@@ -204,7 +204,7 @@ Partial Public Class frmNonSalaryNonResidence
                     drow("JoiningDate") = ""
                     drow("LeavingDate") = ""
                     drow("Branch") = ""
-                    drow("ResStatus") = "Resident"
+                    drow("ResStatus") = "Non-Resident"
                     drow("PANVerified") = 0
                     dtDeducteeMaster.Rows.Add(drow)
                 End If
@@ -234,7 +234,7 @@ Partial Public Class frmNonSalaryNonResidence
                     drow("JoiningDate") = ""
                     drow("LeavingDate") = ""
                     drow("Branch") = ""
-                    drow("ResStatus") = "Resident"
+                    drow("ResStatus") = "Non-Resident"
                     drow("PANVerified") = 0
                     dtDeducteeMaster.Rows.Add(drow)
                 End If
