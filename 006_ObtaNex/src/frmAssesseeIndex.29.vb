@@ -49,7 +49,9 @@ Partial Public Class frmAssesseeIndex
                 Dim blnCanCloseApplication As Boolean = True
                 ' On a cloud server no backup is offered, and the user only confirms closing.
                 If dsApplicationSetting.Tables(0).Select("KeyName ='ServerType'").Length > 0 Then
-                    If dsApplicationSetting.Tables(0).Select("KeyName ='ServerType'")(0).Item("KeyValue") = "CloudServer" Then
+                    Dim blnCloudServer As Boolean = False
+                    blnCloudServer = (dsApplicationSetting.Tables(0).Select("KeyName ='ServerType'")(0).Item("KeyValue") = "CloudServer")
+                    If blnCloudServer Then
                         blnCanCloseApplication = False
                     End If
                 End If
