@@ -206,7 +206,7 @@ L1:
             If cboReturnType.Text = "Revised" Then
                 If sprChallan_Sheet1.Cells(intRow, 2).Text <> "" Then
                     If IsDate(sprChallan_Sheet1.Cells(intRow, 14).Text) Then
-                        dtChallan = CDate(CDate(sprChallan_Sheet1.Cells(intRow, 14).Text).ToString("dd/MM/yyyy"))
+                        dtChallan = CDate(sprChallan_Sheet1.Cells(intRow, 14).Text)
                         If intCount = 1 Then
                             dtTo = dtChallan
                             dtFrom = dtChallan
@@ -222,7 +222,7 @@ L1:
                 End If
             Else
                 If IsDate(sprChallan_Sheet1.Cells(intRow, 14).Text) Then
-                    dtChallan = CDate(CDate(sprChallan_Sheet1.Cells(intRow, 14).Text).ToString("dd/MM/yyyy"))
+                    dtChallan = CDate(sprChallan_Sheet1.Cells(intRow, 14).Text)
                     If intCount = 1 Then
                         dtTo = dtChallan
                         dtFrom = dtChallan
