@@ -165,7 +165,7 @@ L1:
             If cboReturnType.Text = "Revised" Then
                 If sprChallan_Sheet1.Cells(i, 2).Text <> "" Then
                     If IsDate(sprChallan_Sheet1.Cells(i, 14).Text) = True Then
-                        strToDate = CDate(CDate(sprChallan_Sheet1.Cells(i, 14).Text).ToString("dd/MM/yyyy"))
+                        strToDate = CDate(sprChallan_Sheet1.Cells(i, 14).Text)
                         If Counter = 1 Then
                             strFromDate = LastChallanDate.AddYears(-1).ToString("dd/MM/yyyy")
                         End If
@@ -180,7 +180,7 @@ L1:
                 End If
             Else
                 If IsDate(sprChallan_Sheet1.Cells(i, 14).Text) = True Then
-                    strToDate = CDate(CDate(sprChallan_Sheet1.Cells(i, 14).Text).ToString("dd/MM/yyyy"))
+                    strToDate = CDate(sprChallan_Sheet1.Cells(i, 14).Text)
                     If Counter = 1 Then
                         strFromDate = LastChallanDate.AddYears(-1).ToString("dd/MM/yyyy")
                     End If
