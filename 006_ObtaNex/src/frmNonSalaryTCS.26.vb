@@ -110,7 +110,7 @@ Partial Public Class frmNonSalaryTCS
                     ' 27EQ master row with the same deductee name and assessee. For example, IDs
                     ' 12, 15 and 20 give "ID IN(12 , 15 , 20)". Rows with no name match keep their
                     ' values.
-                    strSql = "Update " & tblName & " Set " & tblName & ".PAN =" & masterTbl & ".PAN ," & tblName & ".DeducteeStatus=" & masterTbl & ".Status " & " From " & masterTbl & " Where " & tblName & ".DeducteeName = " & masterTbl & ".DeducteeName  " & " and " & tblName & ".AssesseeNo = " & masterTbl & ".AssesseeNo  " & " And " & masterTbl & ".FormNo ='27EQ'  " & " And " & tblName & ".AssesseeNo =" & lblAssesseeNo.Text & " And " & tblName & ".ID IN(" & strSelect & ")"
+                    strSql = "Update " & tblName & IIf(blnIsMySql, ", " & masterTbl, "") & " Set " & tblName & ".PAN =" & masterTbl & ".PAN ," & tblName & ".DeducteeStatus=" & masterTbl & ".Status " & IIf(blnIsMySql, "", " From " & masterTbl) & " Where " & tblName & ".DeducteeName = " & masterTbl & ".DeducteeName  " & " and " & tblName & ".AssesseeNo = " & masterTbl & ".AssesseeNo  " & " And " & masterTbl & ".FormNo ='27EQ'  " & " And " & tblName & ".AssesseeNo =" & lblAssesseeNo.Text & " And " & tblName & ".ID IN(" & strSelect & ")"
 
                     RunSql(strSql)
 
