@@ -610,9 +610,9 @@ ErrPart:
             ' Copies PAN and Status from the deductee master onto the transaction by matching
             ' DeducteeName and AssesseeNo. Only 27EQ master rows, the current assessee and the
             ' selected IDs are included. If several master rows share a name, this statement
-            ' does not choose between them. The two backends differ only in how the table name
-            ' is quoted.
-            StrSQL = "Update " & strTransMaster & " Set " & strTransMaster & ".PAN =" & strMaster & ".PAN ," & strTransMaster & ".DeducteeStatus=" & strMaster & ".Status " & " From " & strMaster
+            ' does not choose between them. MySQL names the master table in the UPDATE list
+            ' instead of a FROM clause, and quotes the table name with backticks.
+            StrSQL = "Update " & strTransMaster & IIf(blnIsMySql, ", " & strMaster, "") & " Set " & strTransMaster & ".PAN =" & strMaster & ".PAN ," & strTransMaster & ".DeducteeStatus=" & strMaster & ".Status " & IIf(blnIsMySql, "", " From " & strMaster)
 
             StrSQL = StrSQL & " Where " & strTransMaster & ".DeducteeName = " & strMaster & ".DeducteeName  " & " and " & strTransMaster & ".AssesseeNo = " & strMaster & ".AssesseeNo  " & " And " & strMaster & ".FormNo ='27EQ'  " & " And " & strTransMaster & ".AssesseeNo =" & lblAssesseeNo.Text & " And " & strTransMaster & ".ID IN(" & str27DID & ")"
 
