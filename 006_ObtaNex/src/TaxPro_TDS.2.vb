@@ -79,7 +79,7 @@ Partial Module GalreRen_TDS
                 strStateCode = "18"
             Case "LADAKH"
                 strStateCode = "19"
-            Case "LAKHSWADEEP"
+            Case "LAKHSWADEEP", "LAKSHADWEEP"
                 strStateCode = "20"
             Case "MADHYA PRADESH"
                 strStateCode = "21"
