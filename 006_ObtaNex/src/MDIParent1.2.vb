@@ -16,7 +16,9 @@ Partial Public Class MDIParent1
         ' On a cloud server setup the process ends immediately, with no prompt, backup or mail
         ' helper shutdown.
         If (dsApplicationSetting.Tables(0).Select("KeyName ='ServerType'").Length > 0) Then
-            If (dsApplicationSetting.Tables(0).Select("KeyName ='ServerType'")(0).Item("KeyValue") = "CloudServer") Then
+            Dim blnCloudServer As Boolean = False
+            blnCloudServer = (dsApplicationSetting.Tables(0).Select("KeyName ='ServerType'")(0).Item("KeyValue") = "CloudServer")
+            If blnCloudServer Then
                 On Error Resume Next
                 End
             End If
