@@ -61,7 +61,7 @@ Partial Public Class frm140_NonSalaryTDS
 
                 ' Maps the stored one-letter reason to its full description. Any other code,
                 ' including an empty one, leaves the reason cell blank.
-                Select Case (dr1.Item("ReasonForDeduction"))
+                Select Case (dr1.Item("ReasonForDeduction").ToString)
                     Case "A"
                         sprEntry_Sheet1.Cells(1, 3).Text = "A-if lower deduction or no deduction is on account of a certificate under section 395(1)."
                     Case "B"
@@ -148,7 +148,7 @@ Partial Public Class frm140_NonSalaryTDS
                 sprEntry_Sheet1.Cells(5, 3).Value = drMysql.Item("EduCess")
                 sprEntry_Sheet1.Cells(6, 3).Text = drMysql.Item("TDSYesNo")
 
-                Select Case (drMysql.Item("ReasonForDeduction"))
+                Select Case (drMysql.Item("ReasonForDeduction").ToString)
                     Case "A"
                         sprEntry_Sheet1.Cells(1, 3).Text = "A-if lower deduction or no deduction is on account of a certificate under section 395(1)."
                     Case "B"
