@@ -22,10 +22,10 @@ Partial Public Class frm144_NonSalaryNonResidence
             If cboDeductorType.Text = "Central Government" Or cboDeductorType.Text = "State Government" Then
                 Dim blnCIN As Boolean = False
                 For r = 0 To sprChallan_Sheet1.NonEmptyRowCount - 1
-                    If sprChallan_Sheet1.Cells(r, 9).Text.Trim = "" Then
+                    If sprChallan_Sheet1.Cells(r, 11).Text.Trim = "" Then
                         blnCIN = True
                         Exit For
-                    ElseIf sprChallan_Sheet1.Cells(r, 9).Text.Substring(0, 1) = "C" Then
+                    ElseIf sprChallan_Sheet1.Cells(r, 11).Text.Substring(0, 1) = "C" Then
                         blnCIN = True
                         Exit For
                     End If
