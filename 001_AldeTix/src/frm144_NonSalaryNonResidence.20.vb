@@ -204,7 +204,7 @@ Partial Public Class frm144_NonSalaryNonResidence
 
                 lnChallanID = Val(sprChallan_Sheet1.Cells(lnChallanLoopCounter, 1).Value)
 
-                strSQL = "Select Count(*) as TDSRowCount From " & strTDS27Q & "  Where AssesseeNo = " & lblAssesseeNo.Text & " And TagedChallanID = " & lnChallanID & ""
+                strSQL = "Select Count(*) as TDSRowCount From " & strTDS27Q & "  Where AssesseeNo = " & lblAssesseeNo.Text & " And ReturnType='" & Replace(cboReturnType.Text, "'", "''") & "' And TagedChallanID = " & lnChallanID & ""
 
                 If blnIsMySql = False Then
                     ''-------InstantiateIn the DataReader-----""
