@@ -55,8 +55,9 @@ Public Module Returns
     Public Sub PrepareChallan(f As Form, Optional menu As String = "PrepareChallanForAllRecordToolStripMenuItem")
         Dim inner = Ui.DialogHandler
         Ui.DialogHandler = Function(d As Form)
-                               ' The input box is the one form the program shows without a name.
-                               If d.Name = "" Then d.Close() : Return True
+                               ' The input box is the one form the program shows without a name; its OK
+                               ' keeps the date it shows.
+                               If d.Name = "" Then d.Controls.OfType(Of Button)().First(Function(b) b.DialogResult = DialogResult.OK).PerformClick() : Return True
                                Return inner(d)
                            End Function
         Try
