@@ -109,4 +109,50 @@ Public Class Form143Tests
         Assert.Empty(Ui.Messages)
         Deductor.CloseChildren()
     End Sub
+
+    ' Typing the amount into the entry grid, and typing it again, gives the tax collected to the
+    ' paisa (the rounding option is off) and the amount after TCS as the amount plus that tax.
+    <Fact>
+    Public Sub AmountTypedTwice_GivesTaxInPaiseAndAmountAfterTCS()
+        Deductor.Selected()
+        Ui.Messages.Clear()
+        Dim cells = Ui.Run(Function()
+                               Click(Ctl(Of Label)(DefaultForm("frmAssesseeIndex"), "lbl27EQ1"))
+                               Dim f = Child("frm143_NonSalaryTCS")
+                               Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprEntry_Sheet1")
+                               Dim edit = f.GetType().GetMethod("sprEntry_EditChange", BindingFlags.NonPublic Or BindingFlags.Instance)
+                               sheet.Cells(4, 5).Value = "AAAPB1234B"
+                               sheet.Cells(5, 7).Value = "1068"
+                               For Each amount In {100000, 100025}
+                                   sheet.Cells(5, 1).Value = amount
+                                   edit.Invoke(f, {Nothing, New FarPoint.Win.Spread.EditorNotifyEventArgs(5, 1)})
+                               Next
+                               Return {CStr(Val(sheet.Cells(3, 3).Value)), CStr(Val(sheet.Cells(0, 5).Value)), CStr(Val(sheet.Cells(1, 5).Value))}
+                           End Function)
+        Assert.Equal({"2000.5", "2000.5", "102025.5"}, cells)
+        Assert.Empty(Ui.Messages)
+        Deductor.CloseChildren()
+    End Sub
+
+    ' Reason C (collection at the higher rate) chosen for a collectee with a PAN takes the higher
+    ' rate when the amount is typed.
+    <Fact>
+    Public Sub ReasonC_TakesHigherRateWhenAmountIsTyped()
+        Deductor.Selected()
+        Ui.Messages.Clear()
+        Dim cells = Ui.Run(Function()
+                               Click(Ctl(Of Label)(DefaultForm("frmAssesseeIndex"), "lbl27EQ1"))
+                               Dim f = Child("frm143_NonSalaryTCS")
+                               Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprEntry_Sheet1")
+                               sheet.Cells(4, 5).Value = "AAAPB1234B"
+                               sheet.Cells(5, 7).Value = "1068"
+                               sheet.Cells(1, 3).Value = "C-if collection is at higher rate under section 397(2) on account of non-furnishing of PAN."
+                               sheet.Cells(5, 1).Value = 100000
+                               f.GetType().GetMethod("sprEntry_EditChange", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {Nothing, New FarPoint.Win.Spread.EditorNotifyEventArgs(5, 1)})
+                               Return {CStr(Val(sheet.Cells(6, 1).Value)), CStr(Val(sheet.Cells(3, 3).Value))}
+                           End Function)
+        Assert.Equal({"5", "5000"}, cells)
+        Assert.Empty(Ui.Messages)
+        Deductor.CloseChildren()
+    End Sub
 End Class
