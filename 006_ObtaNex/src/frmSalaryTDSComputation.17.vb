@@ -84,12 +84,12 @@ Partial Public Class frmSalaryTDSComputation
             drSal.Item("AmountOfTaxDeductedOnSuperannuationFund") = Val(FVUFields(65))
             drSal.Item("GrossTotalIncomeIncludingContribution") = Val(FVUFields(66))
             drSal.Item("PANCounter") = Trim(FVUFields(31))
-            If FVUFields.Length >= 79 Then
+            If FVUFields.Length > 79 Then
                 drSal.Item("OptedNewRegime") = FVUFields(79)
             Else
                 drSal.Item("OptedNewRegime") = ""
             End If
-            If FVUFields.Length >= 80 Then
+            If FVUFields.Length > 80 Then
                 drSal.Item("OtherTDSTCS") = FVUFields(80)
             Else
                 drSal.Item("OtherTDSTCS") = ""
@@ -160,12 +160,12 @@ Partial Public Class frmSalaryTDSComputation
             drSal.Item("AverageRateOfDeductionOfTax") = Val(FVUFields(63))
             drSal.Item("AmountOfTaxDeductedOnSuperannuationFund") = Val(FVUFields(64))
             drSal.Item("GrossTotalIncomeIncludingContribution") = Val(FVUFields(65))
-            If FVUFields.Length >= 78 Then
+            If FVUFields.Length > 78 Then
                 drSal.Item("OptedNewRegime") = FVUFields(78)
             Else
                 drSal.Item("OptedNewRegime") = ""
             End If
-            If FVUFields.Length >= 80 Then
+            If FVUFields.Length > 80 Then
                 drSal.Item("OtherTDSTCS") = FVUFields(80)
             Else
                 drSal.Item("OtherTDSTCS") = ""
@@ -204,7 +204,7 @@ L0:
         Select Case FVUFields(5)
             Case "80C", "80CCC", "80CCD(1)", "80CCD(1B)", "80CCD(2)", "80D", "80E"
                 lsSql = "Insert Into " & lsTableName & "(AssesseeNo,ReturnType,SalaryID,SectionID,GrossAmount,DeductibleAmount,PAN)Values(" & Val(lblAssesseeNo.Text) & ",'" & Replace(cboReturnType.Text, "'", "''") & "','" & Replace(drSal.Item("SalDetRecNo").ToString, "'", "''") & "','" & Replace(FVUFields(5), "'", "''") & "'," & dblGrossAmount & "," & Val(FVUFields(6)) & ",'" & Replace(drSal.Item("PAN").ToString, "'", "''") & "')"
-                If cboReturnType.Text = "Revisied" Or strTypeOfFile = "Consolidate" Then
+                If cboReturnType.Text = "Revised" Or strTypeOfFile = "Consolidate" Then
                     If FVUFields(5) = "80C" Or FVUFields(5) = "80CCC" Or FVUFields(5) = "80CCD(1)" Then
                         dblAdmissible = dblAdmissible + Val(FVUFields(6))
                     End If
@@ -222,8 +222,8 @@ L0:
         lsSql = "Select * From " & lsTableName & ""
         Dim dtProp As DataTable = Connect.GetTable(lsSql)
 
-        If cboReturnType.Text = "Revisied" Or strTypeOfFile = "Consolidate" Then
-            drSal.Item("Ded80CCEAdmissible") = Math.Round(dblAdmissible, 2)
+        If cboReturnType.Text = "Revised" Or strTypeOfFile = "Consolidate" Then
+            drSal.Item("Ded80CCEAdmissible") = Math.Round(Val(drSal.Item("Ded80CCEAdmissible").ToString()) + dblAdmissible, 2)
         End If
     End Sub
     Private Sub ReadSec16Details(ByVal FVUFields() As String, ByRef drRow As DataRow)
