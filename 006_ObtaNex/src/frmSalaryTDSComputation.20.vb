@@ -246,7 +246,7 @@ Partial Public Class frmSalaryTDSComputation
             mydrsql.Close()
         End If
 
-        Connect.UpdateDataSet(strSQL, myTable)
+        Connect.UpdateDataSet(mySQL, myTable)
         myTable.AcceptChanges()
 
         'Update Employee Name in Salary Master if it is different in Deductee Master for AssesseeNo and PAN
