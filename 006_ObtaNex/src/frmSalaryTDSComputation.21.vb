@@ -198,6 +198,7 @@ Partial Public Class frmSalaryTDSComputation
 			End While
 			dr12.Close()
 		End If
+		strSelect = "Select * From TDS_DeducteeDetails Where AssesseeNo=-1"
 		UpdateDataSet(strSelect, dt)
 		' This marks the PAN rows as Unchanged before the same table collects the name-only rows
 		' below.
@@ -290,6 +291,7 @@ Partial Public Class frmSalaryTDSComputation
 			End While
 			dr12.Close()
 		End If
+		strSelect = "Select * From TDS_DeducteeDetails Where AssesseeNo=-1"
 		UpdateDataSet(strSelect, dt)
 		dt.AcceptChanges()
 
