@@ -84,13 +84,13 @@ Partial Public Class frmSalaryTDSComputation
                 ' the message still shows.
                 If strTrans <> "" Then
                     Dim strTransTABLEName As String
-                    ' SQL Server keeps the year's dash and brackets the name. For lblFY "2024-25"
-                    ' that gives [TDS_SalaryTDSTransaction_2024-25]. The MySQL form swaps dashes
-                    ' for underscores, giving TDS_SalaryTDSTransaction_2024_25.
+                    ' Both keep the year's dash and quote the name, as the form creates the table.
+                    ' For lblFY "2024-25" that gives [TDS_SalaryTDSTransaction_2024-25] or
+                    ' `TDS_SalaryTDSTransaction_2024-25`.
                     If blnIsMySql = False Then
                         strTransTABLEName = "[TDS_SalaryTDSTransaction_" & lblFY.Text & "]"
                     Else
-                        strTransTABLEName = "TDS_SalaryTDSTransaction_" & lblFY.Text.Replace("-", "_")
+                        strTransTABLEName = "`TDS_SalaryTDSTransaction_" & lblFY.Text & "`"
                     End If
 
                     Dim strDeducteeTABLEName As String
@@ -101,6 +101,9 @@ Partial Public Class frmSalaryTDSComputation
                     ' appears in several master rows, the PAN comes from whichever row the engine
                     ' joins.
                     strSQL = "Update " & strTransTABLEName & " Set " & strTransTABLEName & ".PAN =" & strDeducteeTABLEName & ".PAN From " & strDeducteeTABLEName _
+                    & " Where " & strTransTABLEName & ".EmployeeName = " & strDeducteeTABLEName & ".DeducteeName   and " & strTransTABLEName & ".AssesseeNo = " & strDeducteeTABLEName & ".AssesseeNo   And " & strDeducteeTABLEName & ".FormNo ='24Q'   And " & strTransTABLEName & ".AssesseeNo =" & lblAssesseeNo.Text & " And " & strTransTABLEName & ".ID IN(" & strTrans & ")"
+                    ' MySQL has no UPDATE ... FROM; it names both tables in the UPDATE instead.
+                    If blnIsMySql Then strSQL = "Update " & strTransTABLEName & ", " & strDeducteeTABLEName & " Set " & strTransTABLEName & ".PAN =" & strDeducteeTABLEName & ".PAN" _
                     & " Where " & strTransTABLEName & ".EmployeeName = " & strDeducteeTABLEName & ".DeducteeName   and " & strTransTABLEName & ".AssesseeNo = " & strDeducteeTABLEName & ".AssesseeNo   And " & strDeducteeTABLEName & ".FormNo ='24Q'   And " & strTransTABLEName & ".AssesseeNo =" & lblAssesseeNo.Text & " And " & strTransTABLEName & ".ID IN(" & strTrans & ")"
                     ' The statement runs only when the ID list holds nothing but digits, commas
                     ' and spaces, and the assessee number is numeric. Otherwise it is skipped
@@ -184,13 +187,15 @@ Err_Handler:
                 If blnIsMySql = False Then
                     strTransTABLEName = "[TDS_SalaryTDSTransaction_" & lblFY.Text & "]"
                 Else
-                    strTransTABLEName = "TDS_SalaryTDSTransaction_" & lblFY.Text.Replace("-", "_")
+                    strTransTABLEName = "`TDS_SalaryTDSTransaction_" & lblFY.Text & "`"
                 End If
 
                 Dim strDeducteeTABLEName As String
                 strDeducteeTABLEName = "TDS_DeducteeDetails"
 
                 strSQL = "Update " & strTransTABLEName & " Set " & strTransTABLEName & ".PAN =" & strDeducteeTABLEName & ".PAN From " & strDeducteeTABLEName _
+                & " Where " & strTransTABLEName & ".EmployeeName = " & strDeducteeTABLEName & ".DeducteeName   and " & strTransTABLEName & ".AssesseeNo = " & strDeducteeTABLEName & ".AssesseeNo   And " & strDeducteeTABLEName & ".FormNo ='24Q'   And " & strTransTABLEName & ".AssesseeNo =" & lblAssesseeNo.Text & " And " & strTransTABLEName & ".ID IN(" & strTrans & ")"
+                If blnIsMySql Then strSQL = "Update " & strTransTABLEName & ", " & strDeducteeTABLEName & " Set " & strTransTABLEName & ".PAN =" & strDeducteeTABLEName & ".PAN" _
                 & " Where " & strTransTABLEName & ".EmployeeName = " & strDeducteeTABLEName & ".DeducteeName   and " & strTransTABLEName & ".AssesseeNo = " & strDeducteeTABLEName & ".AssesseeNo   And " & strDeducteeTABLEName & ".FormNo ='24Q'   And " & strTransTABLEName & ".AssesseeNo =" & lblAssesseeNo.Text & " And " & strTransTABLEName & ".ID IN(" & strTrans & ")"
                 ' The same guard as the selected-rows update. A non-numeric ID or assessee number
                 ' skips the statement.
