@@ -159,6 +159,16 @@ Partial Public Class frmAnnualSalaryComputationFY1819
                         " And [" & strTablename2 & "].FormNo ='24Q'  " & _
                         " And [" & strTablename1 & "].AssesseeNo =" & FormatIdList(lblAssesseeNo.Text) & _
                         " And [" & strTablename1 & "].ID IN(" & FormatIdList(strSelectedId) & ")"
+                    ' MySQL has no UPDATE ... FROM nor [ ] quoting, and its year table has "_" for the "-" of the year.
+                    If blnIsMySql Then
+                        strTablename1 = "TDS_AnnualSalaryTDSTransaction_" & lblFY.Text.Replace("-", "_")
+                        strSql = "Update " & strTablename1 & ", " & strTablename2 & " Set " & strTablename1 & ".PAN =" & strTablename2 & ".PAN Where " & _
+                            strTablename1 & ".EmployeeName = " & strTablename2 & ".DeducteeName  " & _
+                            " and " & strTablename1 & ".AssesseeNo = " & strTablename2 & ".AssesseeNo  " & _
+                            " And " & strTablename2 & ".FormNo ='24Q'  " & _
+                            " And " & strTablename1 & ".AssesseeNo =" & FormatIdList(lblAssesseeNo.Text) & _
+                            " And " & strTablename1 & ".ID IN(" & FormatIdList(strSelectedId) & ")"
+                    End If
 
                     Call RunSql(strSql)
 
@@ -263,6 +273,15 @@ Err_Renamed:
                     " And [" & strTablename2 & "].FormNo ='24Q'  " & _
                     " And [" & strTablename1 & "].AssesseeNo =" & FormatIdList(lblAssesseeNo.Text) & _
                     " And [" & strTablename1 & "].ID IN(" & FormatIdList(strSelectedId) & ")"
+                If blnIsMySql Then
+                    strTablename1 = "TDS_AnnualSalaryTDSTransaction_" & lblFY.Text.Replace("-", "_")
+                    strSql = "Update " & strTablename1 & ", " & strTablename2 & " Set " & strTablename1 & ".PAN =" & strTablename2 & ".PAN Where " & _
+                        strTablename1 & ".EmployeeName = " & strTablename2 & ".DeducteeName  " & _
+                        " and " & strTablename1 & ".AssesseeNo = " & strTablename2 & ".AssesseeNo  " & _
+                        " And " & strTablename2 & ".FormNo ='24Q'  " & _
+                        " And " & strTablename1 & ".AssesseeNo =" & FormatIdList(lblAssesseeNo.Text) & _
+                        " And " & strTablename1 & ".ID IN(" & FormatIdList(strSelectedId) & ")"
+                End If
 
                 Call RunSql(strSql)
             End If
