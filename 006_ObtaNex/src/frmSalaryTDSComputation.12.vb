@@ -67,11 +67,9 @@ Partial Public Class frmSalaryTDSComputation
                 If sprChallan_Sheet1.Cells(j, 2).Text <> "" Then
 
                     If IsDate(sprChallan_Sheet1.Cells(j, 14).Text) = True Then
-                        ' The date is formatted as dd/MM/yyyy text and parsed back with CDate.
-                        ' That text is read under the current culture's date order.
-                        dtmTDSDepotDate = CDate(CDate(sprChallan_Sheet1.Cells(j, 14).Text).ToString("dd/MM/yyyy"))
+                        dtmTDSDepotDate = CDate(sprChallan_Sheet1.Cells(j, 14).Text)
                         If i = 1 Then
-                            dtmTDSFrom = CDate(dtmTDSTo.AddYears(-1).ToString("dd/MM/yyyy"))
+                            dtmTDSFrom = dtmTDSTo.AddYears(-1)
                         End If
                         If dtmTDSDepotDate > dtmTDSTo Then
                             dtmTDSTo = dtmTDSDepotDate
@@ -85,9 +83,9 @@ Partial Public Class frmSalaryTDSComputation
                 End If
             Else
                 If IsDate(sprChallan_Sheet1.Cells(j, 14).Text) = True Then
-                    dtmTDSDepotDate = CDate(CDate(sprChallan_Sheet1.Cells(j, 14).Text).ToString("dd/MM/yyyy"))
+                    dtmTDSDepotDate = CDate(sprChallan_Sheet1.Cells(j, 14).Text)
                     If i = 1 Then
-                        dtmTDSFrom = CDate(dtmTDSTo.AddYears(-1).ToString("dd/MM/yyyy"))
+                        dtmTDSFrom = dtmTDSTo.AddYears(-1)
                     End If
                     If dtmTDSDepotDate > dtmTDSTo Then
                         dtmTDSTo = dtmTDSDepotDate
@@ -183,9 +181,9 @@ Partial Public Class frmSalaryTDSComputation
                 If sprChallan_Sheet1.Cells(j, 2).Text <> "" Then
 
                     If IsDate(sprChallan_Sheet1.Cells(j, 14).Text) = True Then
-                        dtmTDSDepotDate = CDate(CDate(sprChallan_Sheet1.Cells(j, 14).Text).ToString("dd/MM/yyyy"))
+                        dtmTDSDepotDate = CDate(sprChallan_Sheet1.Cells(j, 14).Text)
                         If ChallanID = 1 Then
-                            dtmTDSFrom = CDate(dtmTDSTo.AddYears(-1).ToString("dd/MM/yyyy"))
+                            dtmTDSFrom = dtmTDSTo.AddYears(-1)
                         End If
                         If dtmTDSDepotDate > dtmTDSTo Then
                             dtmTDSTo = dtmTDSDepotDate
@@ -199,9 +197,9 @@ Partial Public Class frmSalaryTDSComputation
                 End If
             Else
                 If IsDate(sprChallan_Sheet1.Cells(j, 14).Text) = True Then
-                    dtmTDSDepotDate = CDate(CDate(sprChallan_Sheet1.Cells(j, 14).Text).ToString("dd/MM/yyyy"))
+                    dtmTDSDepotDate = CDate(sprChallan_Sheet1.Cells(j, 14).Text)
                     If ChallanID = 1 Then
-                        dtmTDSFrom = CDate(dtmTDSTo.AddYears(-1).ToString("dd/MM/yyyy"))
+                        dtmTDSFrom = dtmTDSTo.AddYears(-1)
                     End If
                     If dtmTDSDepotDate > dtmTDSTo Then
                         dtmTDSTo = dtmTDSDepotDate
