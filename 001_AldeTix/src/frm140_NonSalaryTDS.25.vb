@@ -390,7 +390,7 @@ err_Handler:
                              }
         Dim objITD As New clsITD
         ' The deductor's TAN and its e-filing password are both taken from the assessee index.
-        objITD.loginITD("281", frmAssesseeIndex.txtTAN.Text, frmAssesseeIndex.txtDeductorEfilingOtherFormPassword.Text, Strings.Right(lblFY.Text, 4) & "-" & Val(Strings.Right(lblFY.Text, 2)), strParam)
+        objITD.loginITD("281", frmAssesseeIndex.txtTAN.Text, frmAssesseeIndex.txtDeductorEfilingOtherFormPassword.Text, Strings.Right(lblFY.Text, 4) & "-" & (Val(Strings.Right(lblFY.Text, 4)) + 1), strParam)
     End Sub
 
 End Class
