@@ -131,10 +131,9 @@ L1:
         Dim Parameters() As String = {StrNOP, Val(sprChallan_Sheet1.Cells(sprChallan_Sheet1.ActiveRowIndex, 4).Value), Val(sprChallan_Sheet1.Cells(sprChallan_Sheet1.ActiveRowIndex, 5).Value), Val(sprChallan_Sheet1.Cells(sprChallan_Sheet1.ActiveRowIndex, 6).Value), Val(sprChallan_Sheet1.Cells(sprChallan_Sheet1.ActiveRowIndex, 7).Value), Val(sprChallan_Sheet1.Cells(sprChallan_Sheet1.ActiveRowIndex, 8).Value), Val(sprChallan_Sheet1.Cells(sprChallan_Sheet1.ActiveRowIndex, 9).Value), Val(sprChallan_Sheet1.Cells(sprChallan_Sheet1.ActiveRowIndex, 10).Value)}
         Dim clsDIT As New clsITD
 
-        ' The year argument is the last four characters of lblFY, a dash, and its last two as a
-        ' number. A label ending in 2025 passes "2025-25". Val drops a leading zero, so a label
-        ' ending in 2005 gives "2005-5".
-        clsDIT.loginITD("281", frmAssesseeIndex.txtTAN.Text, frmAssesseeIndex.txtDeductorEfilingOtherFormPassword.Text, Microsoft.VisualBasic.Strings.Right(lblFY.Text, 4) & "-" & Val(Microsoft.VisualBasic.Strings.Right(lblFY.Text, 2)), Parameters)
+        ' The year argument is the assessment year in the form GetAYIndex reads: lblFY
+        ' "2025-2026" gives "2026-2027".
+        clsDIT.loginITD("281", frmAssesseeIndex.txtTAN.Text, frmAssesseeIndex.txtDeductorEfilingOtherFormPassword.Text, Microsoft.VisualBasic.Strings.Right(lblFY.Text, 4) & "-" & (Val(Microsoft.VisualBasic.Strings.Right(lblFY.Text, 4)) + 1), Parameters)
 
     End Sub
     Private Sub mnuDownloadChallanFilefromDIT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDownloadChallanFilefromDIT.Click
