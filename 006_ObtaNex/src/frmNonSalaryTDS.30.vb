@@ -21,9 +21,9 @@ Partial Public Class frmNonSalaryTDS
         ' 3 is blank.
         Dim arrValue() As String = {strNatOfPayment, Val(sprChallan_Sheet1.Cells(sprChallan_Sheet1.ActiveRowIndex, 4).Value), Val(sprChallan_Sheet1.Cells(sprChallan_Sheet1.ActiveRowIndex, 5).Value), Val(sprChallan_Sheet1.Cells(sprChallan_Sheet1.ActiveRowIndex, 6).Value), Val(sprChallan_Sheet1.Cells(sprChallan_Sheet1.ActiveRowIndex, 7).Value), Val(sprChallan_Sheet1.Cells(sprChallan_Sheet1.ActiveRowIndex, 8).Value), Val(sprChallan_Sheet1.Cells(sprChallan_Sheet1.ActiveRowIndex, 9).Value), Val(sprChallan_Sheet1.Cells(sprChallan_Sheet1.ActiveRowIndex, 10).Value)}
         Dim objClsITD As New clsITD
-        ' Val drops any leading zero of the last two label characters, so a label ending in "09"
-        ' contributes 9 after the dash.
-        objClsITD.loginITD("281", frmAssesseeIndex.txtTAN.Text, frmAssesseeIndex.txtDeductorEfilingOtherFormPassword.Text, Strings.Right(lblFY.Text, 4) & "-" & Val(Strings.Right(lblFY.Text, 2)), arrValue)
+        ' The year argument is the assessment year in the form GetAYIndex reads: lblFY
+        ' "2025-2026" gives "2026-2027".
+        objClsITD.loginITD("281", frmAssesseeIndex.txtTAN.Text, frmAssesseeIndex.txtDeductorEfilingOtherFormPassword.Text, Strings.Right(lblFY.Text, 4) & "-" & (Val(Strings.Right(lblFY.Text, 4)) + 1), arrValue)
     End Sub
 
     Private Sub timFVUZip_Tick(sender As Object, e As EventArgs) Handles timFVUZip.Tick
