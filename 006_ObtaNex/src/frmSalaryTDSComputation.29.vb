@@ -184,9 +184,9 @@ err_Renamed:
         drBSRCode(7) = Val(sprChallan_Sheet1.Cells(sprChallan_Sheet1.ActiveRowIndex, 10).Value)
 
         Dim objITD As New clsITD
-        ' The year text is built from the financial-year label, and Val drops a leading zero, so
-        ' "2019-2020" becomes "2020-20" while "2008-2009" becomes "2009-9".
-        objITD.loginITD("280", frmAssesseeIndex.txtTAN.Text, frmAssesseeIndex.txtDeductorEfilingOtherFormPassword.Text, Strings.Right(lblFY.Text, 4) & "-" & Val(Strings.Right(lblFY.Text, 2)), drBSRCode)
+        ' The year argument is the assessment year in the form GetAYIndex reads: lblFY
+        ' "2025-2026" gives "2026-2027".
+        objITD.loginITD("280", frmAssesseeIndex.txtTAN.Text, frmAssesseeIndex.txtDeductorEfilingOtherFormPassword.Text, Strings.Right(lblFY.Text, 4) & "-" & (Val(Strings.Right(lblFY.Text, 4)) + 1), drBSRCode)
     End Sub
 
 
