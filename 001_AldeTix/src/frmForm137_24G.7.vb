@@ -121,10 +121,9 @@ Partial Public Class frmForm137_24G
         ' strInFileName is always empty here, so both paths are the whole doubled path.
         strErrorDirPath = Mid(strSplitStr, 1, Len(strSplitStr) - Len(strInFileName))
         strOutFilePath = Mid(strSplitStr, 1, Len(strSplitStr) - Len(strInFileName))
-        ' Cuts the proposed name and four more characters (".txt") off the end of the doubled
-        ' path, then undoes the doubling. For example, "C:\\Out\\PAA24G.txt" is 19 characters;
-        ' removing 6 + 4 leaves "C:\\Out\\", which becomes "C:\Out\".
-        strOutDirPath = Mid(strSplitStr, 1, Len(strSplitStr) - Len(Strings.Left(strAbbr, 3) & strFormNo) - 4)
+        ' Cuts the chosen file name off the end of the doubled path, then undoes the doubling.
+        ' For example, "C:\\Out\\PAA24G.txt" leaves "C:\\Out\\", which becomes "C:\Out\".
+        strOutDirPath = Mid(strSplitStr, 1, Len(strSplitStr) - Len(System.IO.Path.GetFileName(strSplitStr)))
         strOutDirPath = Replace(strOutDirPath, "\\", "\", 1)
         str27APath = strOutDirPath
         ' File number 2 is opened for output and is left open when this returns, so the caller
