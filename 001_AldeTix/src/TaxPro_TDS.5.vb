@@ -54,7 +54,7 @@ Partial Module GalreRen_TDS
                 iState = 18
             Case "LADAKH"
                 iState = 19
-            Case "LAKHSWADEEP"
+            Case "LAKHSWADEEP", "LAKSHADWEEP"
                 iState = 20
             Case "MADHYA PRADESH", "MADHYAPRADESH"
                 iState = 21
@@ -134,7 +134,7 @@ Partial Module GalreRen_TDS
                 strSt = "15"
             Case "KERALA"
                 strSt = "16"
-            Case "LAKHSWADEEP"
+            Case "LAKHSWADEEP", "LAKSHADWEEP"
                 strSt = "17"
             Case "MADHYA PRADESH"
                 strSt = "18"
