@@ -166,8 +166,11 @@ L2:
                 sqlCmd = Nothing
                 ' Reached only after every CREATE TABLE has run.
                 blnResultOk = True
+                sqlconnection1.Close()
 
             Else
+                sqlRead.Close()
+                sqlconnection1.Close()
                 blnResultOk = True
             End If
 
@@ -288,7 +291,7 @@ L1:
 
     Private Sub btnTestConnectionMySql_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTestConnectionMySql.Click
         On Error GoTo L1
-        Dim cn As MySqlConnection
+        Dim cn As MySqlConnection = Nothing
         Dim strConnectionString As String
         strConnectionString = txtMySQLConString.Text
         cn = New MySqlConnection(strConnectionString)
@@ -297,13 +300,12 @@ L1:
 
             GalreRen_TDS.ShowMessage("Database connection succeeded..")
             blnSuccess = True
-            Exit Sub
         Else
             GalreRen_TDS.ShowMessage("Database Connection fail")
             blnSuccess = False
-            Exit Sub
         End If
 L0:
+        If cn IsNot Nothing Then cn.Dispose()
         Exit Sub
 L1:
         ' Any exception, including a malformed connection string, counts as a failed test.
