@@ -97,7 +97,9 @@ Partial Public Class frmAssesseeIndex
                 ' A ServerType setting of CloudServer suppresses the backup question, leaving only
                 ' the plain close confirmation.
                 If dsApplicationSetting.Tables(0).Select("KeyName ='ServerType'").Length > 0 Then
-                    If dsApplicationSetting.Tables(0).Select("KeyName ='ServerType'")(0).Item("KeyValue") = "CloudServer" Then
+                    Dim blnCloudServer As Boolean = False
+                    blnCloudServer = (dsApplicationSetting.Tables(0).Select("KeyName ='ServerType'")(0).Item("KeyValue") = "CloudServer")
+                    If blnCloudServer Then
                         blnShowBackupMsg = False
                     End If
                 End If
