@@ -150,9 +150,9 @@ L1:
         Dim ds As New DataSet
         Dim da As New SqlDataAdapter("TableData", cnTPTDS)
 
-        If ds.HasChanges Then
+        If objDt.GetChanges() IsNot Nothing Then
             scb = New SqlCommandBuilder(da)
-            da.Update(ds)
+            noOfRows = da.Update(objDt)
         End If
 
 L0:
