@@ -43,7 +43,7 @@ Partial Public Class frmOnlineUpload
                 Return "Karnataka"
             Case "KERALA"
                 Return "Kerala"
-            Case "LAKHSWADEEP"
+            Case "LAKHSWADEEP", "LAKSHADWEEP"
                 Return "Lakshwadeep"
             Case "MADHYA PRADESH"
                 Return "Madhya Pradesh"
