@@ -262,10 +262,8 @@ Partial Public Class frm140_NonSalaryTDS
             If cboReturnType.Text = "Revised" Then
                 If sprChallan_Sheet1.Cells(intRow, 2).Text <> "" Then
                     If IsDate(sprChallan_Sheet1.Cells(intRow, 14).Text) = True Then
-                        ' The date is turned into a dd/MM/yyyy string and parsed again, which
-                        ' drops any time part before comparing with the window end.
-                        dtChallanDate = CDate(CDate(sprChallan_Sheet1.Cells(intRow, 14).Text).ToString("dd/MM/yyyy"))
-                        If intCntr = 1 Then dtStartDate = CDate(dtEndDate.AddYears(-1).ToString("dd/MM/yyyy"))
+                        dtChallanDate = CDate(sprChallan_Sheet1.Cells(intRow, 14).Text)
+                        If intCntr = 1 Then dtStartDate = dtEndDate.AddYears(-1)
                         If dtChallanDate > dtEndDate Then dtEndDate = dtChallanDate
                         If dtStartDate > dtChallanDate Then dtStartDate = dtChallanDate
                         intCntr = intCntr + 1
@@ -273,8 +271,8 @@ Partial Public Class frm140_NonSalaryTDS
                 End If
             Else
                 If IsDate(sprChallan_Sheet1.Cells(intRow, 14).Text) = True Then
-                    dtChallanDate = CDate(CDate(sprChallan_Sheet1.Cells(intRow, 14).Text).ToString("dd/MM/yyyy"))
-                    If intCntr = 1 Then dtStartDate = CDate(dtEndDate.AddYears(-1).ToString("dd/MM/yyyy"))
+                    dtChallanDate = CDate(sprChallan_Sheet1.Cells(intRow, 14).Text)
+                    If intCntr = 1 Then dtStartDate = dtEndDate.AddYears(-1)
                     If dtChallanDate > dtEndDate Then dtEndDate = dtChallanDate
                     If dtStartDate > dtChallanDate Then dtStartDate = dtChallanDate
                     intCntr = intCntr + 1
