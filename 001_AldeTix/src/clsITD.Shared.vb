@@ -776,11 +776,9 @@ Partial Public Class clsITD
                     If retType = "Revised" Then
                         If sprchallan.Cells(intCtr, 2).Text <> "" Then
                             If IsDate(sprchallan.Cells(intCtr, 14).Text) Then
-                                ' The round trip through a dd/MM/yyyy string drops the time part.
-                                ' It assumes CDate reads that pattern under the current culture.
-                                dtChallan = CDate(CDate(sprchallan.Cells(intCtr, 14).Text).ToString("dd/MM/yyyy"))
+                                dtChallan = CDate(sprchallan.Cells(intCtr, 14).Text)
                                 ' intDtctr is 1 only until the first dated row is seen.
-                                If intDtctr = 1 Then dteFromDate = CDate(dteToDate.AddYears(-1).ToString("dd/MM/yyyy"))
+                                If intDtctr = 1 Then dteFromDate = dteToDate.AddYears(-1)
                                 If dtChallan > dteToDate Then dteToDate = dtChallan
                                 If dteFromDate > dtChallan Then dteFromDate = dtChallan
                                 intDtctr += 1
@@ -788,8 +786,8 @@ Partial Public Class clsITD
                         End If
                     Else
                         If IsDate(sprchallan.Cells(intCtr, 14).Text) Then
-                            dtChallan = CDate(CDate(sprchallan.Cells(intCtr, 14).Text).ToString("dd/MM/yyyy"))
-                            If intDtctr = 1 Then dteFromDate = CDate(dteToDate.AddYears(-1).ToString("dd/MM/yyyy"))
+                            dtChallan = CDate(sprchallan.Cells(intCtr, 14).Text)
+                            If intDtctr = 1 Then dteFromDate = dteToDate.AddYears(-1)
                             If dtChallan > dteToDate Then dteToDate = dtChallan
                             If dteFromDate > dtChallan Then dteFromDate = dtChallan
                             intDtctr += 1
@@ -802,8 +800,8 @@ Partial Public Class clsITD
                     If retType = "Revised" Then
                         If sprchallan.Cells(intCtr, 0).Text <> "" Then
                             If IsDate(sprchallan.Cells(intCtr, 13).Text) Then
-                                dtChallan = CDate(CDate(sprchallan.Cells(intCtr, 13).Text).ToString("dd/MM/yyyy"))
-                                If intDtctr = 1 Then dteFromDate = CDate(dteToDate.AddYears(-1).ToString("dd/MM/yyyy"))
+                                dtChallan = CDate(sprchallan.Cells(intCtr, 13).Text)
+                                If intDtctr = 1 Then dteFromDate = dteToDate.AddYears(-1)
                                 If dtChallan > dteToDate Then dteToDate = dtChallan
                                 If dteFromDate > dtChallan Then dteFromDate = dtChallan
                                 intDtctr += 1
@@ -811,8 +809,8 @@ Partial Public Class clsITD
                         End If
                     Else
                         If IsDate(sprchallan.Cells(intCtr, 13).Text) Then
-                            dtChallan = CDate(CDate(sprchallan.Cells(intCtr, 13).Text).ToString("dd/MM/yyyy"))
-                            If intDtctr = 1 Then dteFromDate = CDate(dteToDate.AddYears(-1).ToString("dd/MM/yyyy"))
+                            dtChallan = CDate(sprchallan.Cells(intCtr, 13).Text)
+                            If intDtctr = 1 Then dteFromDate = dteToDate.AddYears(-1)
                             If dtChallan > dteToDate Then dteToDate = dtChallan
                             If dteFromDate > dtChallan Then dteFromDate = dtChallan
                             intDtctr += 1
