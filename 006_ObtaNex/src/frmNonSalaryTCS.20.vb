@@ -283,10 +283,10 @@ Partial Public Class frmNonSalaryTCS
             For i = 0 To sprChallan_Sheet1.NonEmptyRowCount - 1
                 If sprChallan_Sheet1.Cells(i, 2).Text <> "" Then
                     If IsDate(sprChallan_Sheet1.Cells(i, 14).Text) Then
-                        dtCheckFrom = CDate(CDate(sprChallan_Sheet1.Cells(i, 14).Text).ToString("dd/MM/yyyy"))
+                        dtCheckFrom = CDate(sprChallan_Sheet1.Cells(i, 14).Text)
 
                         If intRow = 1 Then
-                            dtFrom = CDate(dtTo.AddYears(-1).ToString("dd/MM/yyyy"))
+                            dtFrom = dtTo.AddYears(-1)
                         End If
                         ' The end of the range moves to the latest challan date when that date is
                         ' after today.
@@ -303,10 +303,10 @@ Partial Public Class frmNonSalaryTCS
         Else
             For i = 0 To sprChallan_Sheet1.NonEmptyRowCount - 1
                 If IsDate(sprChallan_Sheet1.Cells(i, 14).Text) Then
-                    dtCheckFrom = CDate(CDate(sprChallan_Sheet1.Cells(i, 14).Text).ToString("dd/MM/yyyy"))
+                    dtCheckFrom = CDate(sprChallan_Sheet1.Cells(i, 14).Text)
 
                     If intRow = 1 Then
-                        dtFrom = CDate(dtTo.AddYears(-1).ToString("dd/MM/yyyy"))
+                        dtFrom = dtTo.AddYears(-1)
                     End If
                     If dtCheckFrom > dtTo Then
                         dtTo = dtCheckFrom
