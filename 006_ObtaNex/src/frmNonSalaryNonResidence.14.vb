@@ -90,7 +90,7 @@ Partial Public Class frmNonSalaryNonResidence
                     drow("JoiningDate") = ""
                     drow("LeavingDate") = ""
                     drow("Branch") = ""
-                    drow("ResStatus") = "Resident"
+                    drow("ResStatus") = "Non-Resident"
                     ' A NULL PANFlag counts as "", so only an explicit "Y" marks the PAN as
                     ' verified.
                     If Microsoft.VisualBasic.IIf(IsDBNull(drd("PANFlag")) = True, "", drd("PANFlag")) = "Y" Then
@@ -152,7 +152,7 @@ Partial Public Class frmNonSalaryNonResidence
                     drow("JoiningDate") = ""
                     drow("LeavingDate") = ""
                     drow("Branch") = ""
-                    drow("ResStatus") = "Resident"
+                    drow("ResStatus") = "Non-Resident"
                     If Microsoft.VisualBasic.IIf(IsDBNull(drd("PANFlag")) = True, "", drd("PANFlag")) = "Y" Then
                         drow("PANVerified") = 1
                     Else
@@ -204,7 +204,7 @@ Partial Public Class frmNonSalaryNonResidence
                     drow("JoiningDate") = ""
                     drow("LeavingDate") = ""
                     drow("Branch") = ""
-                    drow("ResStatus") = "Resident"
+                    drow("ResStatus") = "Non-Resident"
                     drow("PANVerified") = 0
                     dtDeducteeMaster.Rows.Add(drow)
                 End If
@@ -234,7 +234,7 @@ Partial Public Class frmNonSalaryNonResidence
                     drow("JoiningDate") = ""
                     drow("LeavingDate") = ""
                     drow("Branch") = ""
-                    drow("ResStatus") = "Resident"
+                    drow("ResStatus") = "Non-Resident"
                     drow("PANVerified") = 0
                     dtDeducteeMaster.Rows.Add(drow)
                 End If
@@ -255,7 +255,7 @@ Partial Public Class frmNonSalaryNonResidence
             ' deductees can share them.
             ssqla = "Update " & StrTable & "  " & " Set " & StrTable & ".DeducteeName=" & sTable1 & ".DeducteeName " & " From " & sTable1 & " " & "Where " & "  " & " isnull(" & StrTable & ".PAN,'')=isnull(" & sTable1 & ".PAN,'') And " & StrTable & ".AssesseeNo = " & sTable1 & ".AssesseeNo And " & StrTable & ".AssesseeNo =" & sAssNo & " And " & sTable1 & ".AssesseeNo =" & sAssNo & " And ISNULL(" & StrTable & ".PAN,'') Not IN ('','PANAPPLIED','PANNOTAVBL','PANINVALID') And ISNULL(" & sTable1 & ".PAN,'') Not IN ('','PANAPPLIED','PANNOTAVBL','PANINVALID') And isnull(" & StrTable & ".DeducteeName,'') <> isnull(" & sTable1 & ".DeducteeName,'') And TDS_DeducteeDetails.FormNo='27Q' "
         Else
-            ssqla = "Update " & StrTable & "  " & " Set " & StrTable & ".DeducteeName=" & sTable1 & ".DeducteeName " & " From " & sTable1 & " " & "Where " & "  " & " ifnull(" & StrTable & ".PAN,'')=ifnull(" & sTable1 & ".PAN,'') And " & StrTable & ".AssesseeNo = " & sTable1 & ".AssesseeNo And " & StrTable & ".AssesseeNo =" & sAssNo & " And " & sTable1 & ".AssesseeNo =" & sAssNo & " And IFNULL(" & StrTable & ".PAN,'') Not IN ('','PANAPPLIED','PANNOTAVBL','PANINVALID') And IFNULL(" & sTable1 & ".PAN,'') Not IN ('','PANAPPLIED','PANNOTAVBL','PANINVALID') And ifnull(" & StrTable & ".DeducteeName,'') <> ifnull(" & sTable1 & ".DeducteeName,'') And TDS_DeducteeDetails.FormNo='27Q' "
+            ssqla = "Update " & StrTable & ", " & sTable1 & " Set " & StrTable & ".DeducteeName=" & sTable1 & ".DeducteeName " & "Where " & "  " & " ifnull(" & StrTable & ".PAN,'')=ifnull(" & sTable1 & ".PAN,'') And " & StrTable & ".AssesseeNo = " & sTable1 & ".AssesseeNo And " & StrTable & ".AssesseeNo =" & sAssNo & " And " & sTable1 & ".AssesseeNo =" & sAssNo & " And IFNULL(" & StrTable & ".PAN,'') Not IN ('','PANAPPLIED','PANNOTAVBL','PANINVALID') And IFNULL(" & sTable1 & ".PAN,'') Not IN ('','PANAPPLIED','PANNOTAVBL','PANINVALID') And ifnull(" & StrTable & ".DeducteeName,'') <> ifnull(" & sTable1 & ".DeducteeName,'') And TDS_DeducteeDetails.FormNo='27Q' "
         End If
         RunSql(ssqla)
 
