@@ -130,11 +130,7 @@ Partial Public Class frm138_SalaryTDSComputation
                             ' PAN is copied from the master row with the same name and assessee
                             ' number, using only 24Q entries; rows with no matching name keep
                             ' their PAN.
-                            If blnIsMySql = False Then
-                                aa = "Update " & tblMain & " Set " & tblMain & ".PAN =" & TblMaster & ".PAN From " & TblMaster
-                            Else
-                                aa = "Update " & tblMain & ", " & TblMaster & " Set " & tblMain & ".PAN =" & TblMaster & ".PAN"
-                            End If
+                            aa = "Update " & tblMain & IIf(blnIsMySql, ", " & TblMaster, "") & " Set " & tblMain & ".PAN =" & TblMaster & ".PAN" & IIf(blnIsMySql, "", " From " & TblMaster)
                             ' Val turns a label with no leading number into 0, so the update then
                             ' matches no assessee.
                             aa = aa & " Where " & tblMain & ".EmployeeName = " & TblMaster & ".DeducteeName  " & " and " & tblMain & ".AssesseeNo = " & TblMaster & ".AssesseeNo  " & " And " & TblMaster & ".FormNo ='24Q'  " & " And " & tblMain & ".AssesseeNo =" & Val(Me.lblAssesseeNo.Text) & " And " & tblMain & ".ID IN(" & strID & ")"
@@ -240,11 +236,7 @@ Partial Public Class frm138_SalaryTDSComputation
                         tblMain = "TDSForm138_SalaryTDSTransaction_" & strTaxYear
                     End If
                     TblMaster = "TDS_DeducteeDetails"
-                    If blnIsMySql = False Then
-                        aa = "Update " & tblMain & " Set " & tblMain & ".PAN =" & TblMaster & ".PAN From " & TblMaster
-                    Else
-                        aa = "Update " & tblMain & ", " & TblMaster & " Set " & tblMain & ".PAN =" & TblMaster & ".PAN"
-                    End If
+                    aa = "Update " & tblMain & IIf(blnIsMySql, ", " & TblMaster, "") & " Set " & tblMain & ".PAN =" & TblMaster & ".PAN" & IIf(blnIsMySql, "", " From " & TblMaster)
                     aa = aa & " Where " & tblMain & ".EmployeeName = " & TblMaster & ".DeducteeName  " & " and " & tblMain & ".AssesseeNo = " & TblMaster & ".AssesseeNo  " & " And " & TblMaster & ".FormNo ='24Q'  " & " And " & tblMain & ".AssesseeNo =" & Val(Me.lblAssesseeNo.Text) & " And " & tblMain & ".ID IN(" & strID & ")"
 
                     Call RunSql(aa)

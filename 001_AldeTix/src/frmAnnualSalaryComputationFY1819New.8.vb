@@ -350,19 +350,12 @@ Partial Public Class frmAnnualSalaryComputationFY1819New
                         ' name; MySQL uses its multi-table UPDATE form. PAN is copied from the 24Q
                         ' deductee-master row whose DeducteeName equals the EmployeeName under the
                         ' same assessee. Rows with no matching master name keep their current PAN.
-                        If blnIsMySql = False Then
-                            strSQL = "Update " & p_strQtrTDSTransactionTableName & " Set " & p_strQtrTDSTransactionTableName & ".PAN =" & p_strDeducteeMasterTableName & ".PAN " & _
-                                     "From " & p_strDeducteeMasterTableName &
-                                     " Where " & p_strQtrTDSTransactionTableName & ".EmployeeName = " & p_strDeducteeMasterTableName & ".DeducteeName  " &
-                                     " and " & p_strQtrTDSTransactionTableName & ".AssesseeNo = " & p_strDeducteeMasterTableName & ".AssesseeNo   " &
-                                     "And " & p_strDeducteeMasterTableName & ".FormNo ='24Q'  " & " And " & p_strQtrTDSTransactionTableName & ".AssesseeNo =" & lblAssesseeNo.Text & " And " & p_strQtrTDSTransactionTableName & ".ID IN(" & ToIdList(strID) & ")"
-                        Else
-                            p_strQtrTDSTransactionTableName = "`" & "TDS_AnnualSalaryTDSTransactionNew_" & strTaxYear & "`"
-                            strSQL = "Update " & p_strQtrTDSTransactionTableName & ", " & p_strDeducteeMasterTableName & " Set " & p_strQtrTDSTransactionTableName & ".PAN =" & p_strDeducteeMasterTableName & ".PAN " &
-                                     " Where " & p_strQtrTDSTransactionTableName & ".EmployeeName = " & p_strDeducteeMasterTableName & ".DeducteeName  " &
-                                     " and " & p_strQtrTDSTransactionTableName & ".AssesseeNo = " & p_strDeducteeMasterTableName & ".AssesseeNo   " &
-                                     "And " & p_strDeducteeMasterTableName & ".FormNo ='24Q'  " & " And " & p_strQtrTDSTransactionTableName & ".AssesseeNo =" & lblAssesseeNo.Text & " And " & p_strQtrTDSTransactionTableName & ".ID IN(" & ToIdList(strID) & ")"
-                        End If
+                        If blnIsMySql Then p_strQtrTDSTransactionTableName = "`" & "TDS_AnnualSalaryTDSTransactionNew_" & strTaxYear & "`"
+                        strSQL = "Update " & p_strQtrTDSTransactionTableName & IIf(blnIsMySql, ", " & p_strDeducteeMasterTableName, "") & " Set " & p_strQtrTDSTransactionTableName & ".PAN =" & p_strDeducteeMasterTableName & ".PAN " & _
+                                 IIf(blnIsMySql, "", "From " & p_strDeducteeMasterTableName) &
+                                 " Where " & p_strQtrTDSTransactionTableName & ".EmployeeName = " & p_strDeducteeMasterTableName & ".DeducteeName  " &
+                                 " and " & p_strQtrTDSTransactionTableName & ".AssesseeNo = " & p_strDeducteeMasterTableName & ".AssesseeNo   " &
+                                 "And " & p_strDeducteeMasterTableName & ".FormNo ='24Q'  " & " And " & p_strQtrTDSTransactionTableName & ".AssesseeNo =" & lblAssesseeNo.Text & " And " & p_strQtrTDSTransactionTableName & ".ID IN(" & ToIdList(strID) & ")"
                         Call Connect.RunSql(strSQL)
                     End If
                 End If
@@ -426,19 +419,12 @@ Partial Public Class frmAnnualSalaryComputationFY1819New
                 If strID <> "" Then
                     Dim p_strQtrTDSTransactionTableName As String = "[" & "TDS_AnnualSalaryTDSTransactionNew_" & strTaxYear & "]"
                     Dim p_strDeducteeMasterTableName As String = "TDS_DeducteeDetails"
-                    If blnIsMySql = False Then
-                        strSQL = "Update " & p_strQtrTDSTransactionTableName & " Set " & p_strQtrTDSTransactionTableName & ".PAN =" & p_strDeducteeMasterTableName & ".PAN " &
-                                 "From " & p_strDeducteeMasterTableName &
-                                 " Where " & p_strQtrTDSTransactionTableName & ".EmployeeName = " & p_strDeducteeMasterTableName & ".DeducteeName  " &
-                                 " and " & p_strQtrTDSTransactionTableName & ".AssesseeNo = " & p_strDeducteeMasterTableName & ".AssesseeNo   " &
-                                 "And " & p_strDeducteeMasterTableName & ".FormNo ='24Q'  " & " And " & p_strQtrTDSTransactionTableName & ".AssesseeNo =" & lblAssesseeNo.Text & " And " & p_strQtrTDSTransactionTableName & ".ID IN(" & ToIdList(strID) & ")"
-                    Else
-                        p_strQtrTDSTransactionTableName = "`" & "TDS_AnnualSalaryTDSTransactionNew_" & strTaxYear & "`"
-                        strSQL = "Update " & p_strQtrTDSTransactionTableName & ", " & p_strDeducteeMasterTableName & " Set " & p_strQtrTDSTransactionTableName & ".PAN =" & p_strDeducteeMasterTableName & ".PAN " &
-                                 " Where " & p_strQtrTDSTransactionTableName & ".EmployeeName = " & p_strDeducteeMasterTableName & ".DeducteeName  " &
-                                 " and " & p_strQtrTDSTransactionTableName & ".AssesseeNo = " & p_strDeducteeMasterTableName & ".AssesseeNo   " &
-                                 "And " & p_strDeducteeMasterTableName & ".FormNo ='24Q'  " & " And " & p_strQtrTDSTransactionTableName & ".AssesseeNo =" & lblAssesseeNo.Text & " And " & p_strQtrTDSTransactionTableName & ".ID IN(" & ToIdList(strID) & ")"
-                    End If
+                    If blnIsMySql Then p_strQtrTDSTransactionTableName = "`" & "TDS_AnnualSalaryTDSTransactionNew_" & strTaxYear & "`"
+                    strSQL = "Update " & p_strQtrTDSTransactionTableName & IIf(blnIsMySql, ", " & p_strDeducteeMasterTableName, "") & " Set " & p_strQtrTDSTransactionTableName & ".PAN =" & p_strDeducteeMasterTableName & ".PAN " &
+                             IIf(blnIsMySql, "", "From " & p_strDeducteeMasterTableName) &
+                             " Where " & p_strQtrTDSTransactionTableName & ".EmployeeName = " & p_strDeducteeMasterTableName & ".DeducteeName  " &
+                             " and " & p_strQtrTDSTransactionTableName & ".AssesseeNo = " & p_strDeducteeMasterTableName & ".AssesseeNo   " &
+                             "And " & p_strDeducteeMasterTableName & ".FormNo ='24Q'  " & " And " & p_strQtrTDSTransactionTableName & ".AssesseeNo =" & lblAssesseeNo.Text & " And " & p_strQtrTDSTransactionTableName & ".ID IN(" & ToIdList(strID) & ")"
                     Call Connect.RunSql(strSQL)
                 End If
             End If

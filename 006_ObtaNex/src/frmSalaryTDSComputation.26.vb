@@ -100,10 +100,7 @@ Partial Public Class frmSalaryTDSComputation
                     ' 24Q. A transaction whose name has no master row keeps its PAN. When one name
                     ' appears in several master rows, the PAN comes from whichever row the engine
                     ' joins.
-                    strSQL = "Update " & strTransTABLEName & " Set " & strTransTABLEName & ".PAN =" & strDeducteeTABLEName & ".PAN From " & strDeducteeTABLEName _
-                    & " Where " & strTransTABLEName & ".EmployeeName = " & strDeducteeTABLEName & ".DeducteeName   and " & strTransTABLEName & ".AssesseeNo = " & strDeducteeTABLEName & ".AssesseeNo   And " & strDeducteeTABLEName & ".FormNo ='24Q'   And " & strTransTABLEName & ".AssesseeNo =" & lblAssesseeNo.Text & " And " & strTransTABLEName & ".ID IN(" & strTrans & ")"
-                    ' MySQL has no UPDATE ... FROM; it names both tables in the UPDATE instead.
-                    If blnIsMySql Then strSQL = "Update " & strTransTABLEName & ", " & strDeducteeTABLEName & " Set " & strTransTABLEName & ".PAN =" & strDeducteeTABLEName & ".PAN" _
+                    strSQL = "Update " & strTransTABLEName & IIf(blnIsMySql, ", " & strDeducteeTABLEName, "") & " Set " & strTransTABLEName & ".PAN =" & strDeducteeTABLEName & ".PAN" & IIf(blnIsMySql, "", " From " & strDeducteeTABLEName) _
                     & " Where " & strTransTABLEName & ".EmployeeName = " & strDeducteeTABLEName & ".DeducteeName   and " & strTransTABLEName & ".AssesseeNo = " & strDeducteeTABLEName & ".AssesseeNo   And " & strDeducteeTABLEName & ".FormNo ='24Q'   And " & strTransTABLEName & ".AssesseeNo =" & lblAssesseeNo.Text & " And " & strTransTABLEName & ".ID IN(" & strTrans & ")"
                     ' The statement runs only when the ID list holds nothing but digits, commas
                     ' and spaces, and the assessee number is numeric. Otherwise it is skipped
@@ -193,9 +190,7 @@ Err_Handler:
                 Dim strDeducteeTABLEName As String
                 strDeducteeTABLEName = "TDS_DeducteeDetails"
 
-                strSQL = "Update " & strTransTABLEName & " Set " & strTransTABLEName & ".PAN =" & strDeducteeTABLEName & ".PAN From " & strDeducteeTABLEName _
-                & " Where " & strTransTABLEName & ".EmployeeName = " & strDeducteeTABLEName & ".DeducteeName   and " & strTransTABLEName & ".AssesseeNo = " & strDeducteeTABLEName & ".AssesseeNo   And " & strDeducteeTABLEName & ".FormNo ='24Q'   And " & strTransTABLEName & ".AssesseeNo =" & lblAssesseeNo.Text & " And " & strTransTABLEName & ".ID IN(" & strTrans & ")"
-                If blnIsMySql Then strSQL = "Update " & strTransTABLEName & ", " & strDeducteeTABLEName & " Set " & strTransTABLEName & ".PAN =" & strDeducteeTABLEName & ".PAN" _
+                strSQL = "Update " & strTransTABLEName & IIf(blnIsMySql, ", " & strDeducteeTABLEName, "") & " Set " & strTransTABLEName & ".PAN =" & strDeducteeTABLEName & ".PAN" & IIf(blnIsMySql, "", " From " & strDeducteeTABLEName) _
                 & " Where " & strTransTABLEName & ".EmployeeName = " & strDeducteeTABLEName & ".DeducteeName   and " & strTransTABLEName & ".AssesseeNo = " & strDeducteeTABLEName & ".AssesseeNo   And " & strDeducteeTABLEName & ".FormNo ='24Q'   And " & strTransTABLEName & ".AssesseeNo =" & lblAssesseeNo.Text & " And " & strTransTABLEName & ".ID IN(" & strTrans & ")"
                 ' The same guard as the selected-rows update. A non-numeric ID or assessee number
                 ' skips the statement.
