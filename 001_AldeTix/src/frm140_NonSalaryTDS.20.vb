@@ -50,9 +50,9 @@ Partial Public Class frm140_NonSalaryTDS
             strErrorDirPath = Microsoft.VisualBasic.Mid(FilePath, 1, Microsoft.VisualBasic.Len(FilePath) - Microsoft.VisualBasic.Len(InFileName))
             strOutFilePath = Microsoft.VisualBasic.Mid(FilePath, 1, Microsoft.VisualBasic.Len(FilePath) - Microsoft.VisualBasic.Len(InFileName))
 
-            ' Keeps everything up to and including the last backslash, so this is the folder of
-            ' the chosen file. For example, "D:\Returns\ABC140.txt" leaves "D:\Returns\".
-            strOutDirPath = Microsoft.VisualBasic.Left(FilePath, InStrRev(FilePath, "\"))
+            ' Cuts the chosen file's name off the end, so this is its folder. For example,
+            ' "D:\Returns\ABC140.txt" leaves "D:\Returns\".
+            strOutDirPath = Microsoft.VisualBasic.Mid(FilePath, 1, Microsoft.VisualBasic.Len(FilePath) - Microsoft.VisualBasic.Len(System.IO.Path.GetFileName(FilePath)))
             str27APath = strOutDirPath
             ' The challan copy goes to the folder of the chosen file.
             strCopyChallanPath = strOutDirPath

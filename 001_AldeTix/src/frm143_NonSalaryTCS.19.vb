@@ -107,9 +107,8 @@ Partial Public Class frm143_NonSalaryTCS
         ' name included.
         strErrorDirPath = Mid$(strTempOutPath, 1, Len(strTempOutPath) - Len(strFVULogFile))
         strOutFilePath = Mid$(strTempOutPath, 1, Len(strTempOutPath) - Len(strFVULogFile))
-        ' Cuts everything after the last backslash off the end. "D:\Ret\CD127EQ.txt" gives
-        ' "D:\Ret\".
-        strOutDirPath = Mid$(strTempOutPath, 1, InStrRev(strTempOutPath, "\"))
+        ' Cuts the chosen file's name off the end. "D:\Ret\CD127EQ.txt" gives "D:\Ret\".
+        strOutDirPath = Mid$(strTempOutPath, 1, Len(strTempOutPath) - Len(System.IO.Path.GetFileName(strTempOutPath)))
         str27APath = strOutDirPath
         strCopyChallanPath = strOutDirPath
 
