@@ -43,8 +43,8 @@ Partial Public Class frmApplicationSetting
         txtMachineName.Text = System.Windows.Forms.SystemInformation.ComputerName.ToString
         cboAuthenticationMode.SelectedIndex = 0 'SQL setup
         If txtSharedPath.Text = "" Then
-            ' This replaces the L1 handler for the rest of the procedure, so once the shared path
-            ' was blank, later errors are stepped over instead of reported.
+            ' This replaces the L1 handler while the shared path is read from the registry, so
+            ' errors in that step are stepped over instead of reported.
             On Error Resume Next
             ' "Server" and "Client" installs read different keys; any other value, or none, falls
             ' through to the same TPDBPath read as a server install.
@@ -77,6 +77,7 @@ L2:
                     Exit For
                 End If
             Next
+            On Error GoTo L1
         End If
         ' Connects to master because GalreRenTDS may not exist yet. txtConnectionString must end
         ' with ";" or this key runs into the previous value; timeout is the connect timeout in
@@ -246,6 +247,8 @@ L2:
         End If
 ' Single exit point; L1 resumes here after showing the error.
 L0:
+        Me.Cursor = Cursors.Default
+        If sqlconnection1 IsNot Nothing Then sqlconnection1.Dispose()
         Exit Sub
 L1:
         MsgBox("Error at btnNewUser_Click : " + Err.Description)
