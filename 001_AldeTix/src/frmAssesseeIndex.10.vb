@@ -91,7 +91,7 @@ Partial Public Class frmAssesseeIndex
         UpdateDataSet(strSql, dt)
         If blnAddNew = True Then
             Dim strQry As String
-            strQry = "Select AssesseeNo from TDS_AssesseeInfo Where Assessee_Name ='" & StrName.Replace("'", "''") & "' And PAN ='" & txtPAN.Text.Replace("'", "''") & "' And TAN ='" & txtTAN.Text.Replace("'", "''") & "' And Date_of_Birth ='" & mskDOB.Text.Replace("'", "''") & "'"
+            strQry = "Select Max(AssesseeNo) from TDS_AssesseeInfo Where Assessee_Name ='" & StrName.Replace("'", "''") & "' And PAN ='" & txtPAN.Text.Replace("'", "''") & "' And TAN ='" & txtTAN.Text.Replace("'", "''") & "' And Date_of_Birth ='" & mskDOB.Text.Replace("'", "''") & "'"
             lnNewAssesseeNo = CLng(Val(Getsqlvalue(strQry, Nothing).ToString))
         End If
 
@@ -358,6 +358,7 @@ HandleErr:
         End If
         SaveAssesseeInfo()
         SaveBankInfo()
+        SaveDSC()
         If blnAddNew = True Then
             blnAddingAssessee = True
             LoadAssesseeList()
@@ -375,6 +376,7 @@ HandleErr:
             lstList.SelectedItems(0).EnsureVisible()
             lstList.Focus()
         End If
+        On Error GoTo HandleErr
         Timer1.Enabled = False
         btnSave.Text = "Save Assessee Info"
         blnAddNew = False
@@ -384,7 +386,6 @@ HandleErr:
 
         If blnShowNewAssesseeInTPIT = True And blnAddingAssessee = True And blnIsMySql = False Then AddAssesseeToTaxProIT(CInt(lnNewAssesseeNo))
 
-        SaveDSC()
         picAutoFillAssesseeInfo.Enabled = False
         btnAutoFill.Enabled = False
 exitHere:
@@ -454,10 +455,12 @@ HandleErr:
         sqlDR = sqlComm.ExecuteReader()
         If sqlDR.HasRows = False Then
             sqlDR.Close()
+            cnMaster.Close()
             sqlComm = Nothing
             Exit Sub
         End If
         sqlDR.Close()
+        cnMaster.Close()
         sqlComm = Nothing
 
 
@@ -536,6 +539,7 @@ HandleErr:
         daTDS.Update(dtTDS)
         daTDS.Dispose()
         dtTDS.Dispose()
+        cntIT.Close()
 
     End Sub
 
