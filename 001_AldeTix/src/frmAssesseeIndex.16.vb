@@ -390,6 +390,18 @@ Partial Public Class frmAssesseeIndex
         ' and checks one month at a time, from April to March.
         If CheckTableExist(strTableName) = True Then
             If Check24GDataExist(strTableName, "") = True Then
+                lbl24GApr.Text = ""
+                lbl24GMay.Text = ""
+                lbl24GJun.Text = ""
+                lbl24GJul.Text = ""
+                lbl24GAug.Text = ""
+                lbl24GSep.Text = ""
+                lbl24GOct.Text = ""
+                lbl24GNov.Text = ""
+                lbl24GDec.Text = ""
+                lbl24GJan.Text = ""
+                lbl24GFeb.Text = ""
+                lbl24GMar.Text = ""
                 If Check24GDataExist(strTableName, "Apr") = True Then
                     lbl24GApr.Text = "ü"
                 End If
@@ -460,6 +472,18 @@ Partial Public Class frmAssesseeIndex
         strTableName = "TDS_Form137_24GRevised"
         If CheckTableExist(strTableName) = True Then
             If Check24GDataExist(strTableName, "") = True Then
+                lbl24GRApr.Text = ""
+                lbl24GRMay.Text = ""
+                lbl24GRJun.Text = ""
+                lbl24GRJul.Text = ""
+                lbl24GRAug.Text = ""
+                lbl24GRSep.Text = ""
+                lbl24GROct.Text = ""
+                lbl24GRNov.Text = ""
+                lbl24GRDec.Text = ""
+                lbl24GRJan.Text = ""
+                lbl24GRFeb.Text = ""
+                lbl24GRMar.Text = ""
                 If Check24GDataExist(strTableName, "Apr") = True Then
                     lbl24GRApr.Text = "ü"
                 End If
