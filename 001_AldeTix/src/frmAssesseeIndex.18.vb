@@ -45,10 +45,11 @@ Partial Public Class frmAssesseeIndex
         strTextFileName = oFD.FileName
         If strTextFileName = "" Then Exit Sub
 
+        On Error GoTo ErrHandle
         objReader = File.OpenText(strTextFileName)
-        ' The comparison is case-sensitive, so only a lowercase ".tds" ending selects the
+        ' The comparison ignores case, so a ".tds" ending in any case selects the
         ' consolidated field layout. Any other ending is read with the text-file layout.
-        If Microsoft.VisualBasic.Right(oFD.FileName, 4) = ".tds" Then
+        If LCase(Microsoft.VisualBasic.Right(oFD.FileName, 4)) = ".tds" Then
             blnConsolidate = True
         Else
             blnConsolidate = False
@@ -69,6 +70,7 @@ Partial Public Class frmAssesseeIndex
                         ' into the BH branch, so the first FH or BH line met supplies the client.
                         If Fields(3) = "C" Then
                             MsgBox("File selected is not a valid file. Only Original Return Text file or Consolidate File allowed.", MsgBoxStyle.Information)
+                            objReader.Close()
                             Exit Sub
                         Else
                             GoTo HeaderFound
@@ -197,6 +199,7 @@ HeaderFound:
                             txtGSTIN.Text = Fields(68)
                         End If
                         btnSave_Click(sender, e)
+                        blnFound = True
                         ' Only one client is created per file. Reading stops at the first header.
                         Exit Do
                 End Select
@@ -206,8 +209,9 @@ HeaderFound:
         btnSave.BackgroundImage = btnImage.BackgroundImage
         btnAdd.BackgroundImage = btnImage.BackgroundImage
         btnModify.BackgroundImage = btnImage.BackgroundImage
-        MsgBox("Added Successfully")
+        If blnFound Then MsgBox("Added Successfully")
 ExitHandler:
+        If objReader IsNot Nothing Then objReader.Close()
         Exit Sub
 ErrHandle:
         MsgBox("Error at frmAssesseeIndex - AddDeductorFromTextConsolidateFile_Click : " & vbNewLine & Err.Description)
@@ -282,7 +286,11 @@ ErrHandle:
         ' request.
         If CheckPan(txtPAN.Text) = True Then
             If PAN.IsConnectionAvailable() Then
-                Call GetPANDet(txtPAN.Text)
+                Try
+                    Call GetPANDet(txtPAN.Text)
+                Catch ex As Exception
+                    MsgBox(ex.Message)
+                End Try
             Else
                 MsgBox("Internet Connection Not Detected")
             End If
@@ -429,9 +437,7 @@ ErrHandle:
         ' The database row changed is the one in lnAssesseeNo, not the one read from the list
         ' item. The colour and the stored mark agree only when lnAssesseeNo was set from this
         ' selection.
-        i.BackColor = Drawing.Color.FromArgb(195, 225, 255)
-        ' The colour is applied before the update, so a failed update is skipped and leaves the
-        ' item marked on screen.
+        ' The colour is applied only after the update succeeds; a failed update is reported.
         On Error Resume Next
         Dim cmdInsert As SqlCommand = New SqlCommand
         Dim strsql As String
@@ -439,6 +445,11 @@ ErrHandle:
         strsql = "Update [TDS_AssesseeInfo] Set MarkSMS=1 Where AssesseeNo=" & lnAssesseeNo.ToString
         cmdInsert = New SqlCommand(strsql, cnTPTDS)
         cmdInsert.ExecuteNonQuery()
+        If Err.Number = 0 Then
+            i.BackColor = Drawing.Color.FromArgb(195, 225, 255)
+        Else
+            MsgBox("Error at frmAssesseeIndex - MarkSelectedAssesseeForSMS : " & vbNewLine & Err.Description)
+        End If
     End Sub
 
     Private Sub RemoveSMSMarkForSelectedAssesseeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RemoveSMSMarkForSelectedAssesseeToolStripMenuItem.Click
@@ -446,7 +457,6 @@ ErrHandle:
         Dim i As ListViewItem
         i = lstList.SelectedItems(0)
 
-        i.BackColor = Drawing.Color.White
         On Error Resume Next
         Dim cmdInsert As SqlCommand = New SqlCommand
         Dim strsql As String
@@ -454,6 +464,11 @@ ErrHandle:
         strsql = "Update [TDS_AssesseeInfo] Set MarkSMS=0 Where AssesseeNo=" & lnAssesseeNo.ToString
         cmdInsert = New SqlCommand(strsql, cnTPTDS)
         cmdInsert.ExecuteNonQuery()
+        If Err.Number = 0 Then
+            i.BackColor = Drawing.Color.White
+        Else
+            MsgBox("Error at frmAssesseeIndex - RemoveSMSMarkForSelectedAssessee : " & vbNewLine & Err.Description)
+        End If
     End Sub
 
     Private Sub SendSMSToSelectedAsssesseeToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SendSMSToSelectedAsssesseeToolStripMenuItem.Click
@@ -465,7 +480,7 @@ ErrHandle:
             If strSMSMobileNumbers = "" Then
                 strSMSMobileNumbers = txtMobile2.Text
             Else
-                strSMSMobileNumbers = strSMSMobileNumbers & txtMobile2.Text
+                strSMSMobileNumbers = strSMSMobileNumbers & "," & txtMobile2.Text
             End If
         End If
 
