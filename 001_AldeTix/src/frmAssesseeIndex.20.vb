@@ -63,6 +63,9 @@ Partial Public Class frmAssesseeIndex
         ' The row is only flagged, not deleted, so the unhide screen can bring it back.
         strSql = "Update TDS_AssesseeInfo Set HideFlag=1 Where AssesseeNo=" & lnAssesseeNo.ToString & ""
         RunSql(strSql)
+        ' RunSql shows its own error and clears it, so the stored flag is read back: the item
+        ' stays in the list when the update did not take.
+        If Val(Getsqlvalue("Select HideFlag From TDS_AssesseeInfo Where AssesseeNo=" & lnAssesseeNo.ToString, Nothing)) <> 1 Then Exit Sub
         ' Removed from the list without reloading it.
         lstList.Items.Remove(objItem)
 
@@ -256,7 +259,7 @@ Partial Public Class frmAssesseeIndex
                 ' This program closes only after the previous-year program has been started.
                 btnExit_Click(Nothing, Nothing)
             Else
-                cboFY.SelectedItem = -1
+                MsgBox("Previous year TDS software not found.", MsgBoxStyle.Information)
                 Exit Sub
 
             End If
