@@ -30,7 +30,7 @@ Partial Public Class frmAssesseeIndex
                 End If
 
 
-                If IsNothing(objTAToken) = False And objTAToken.IsSuccess = True Then
+                If IsNothing(objTAToken) = False AndAlso objTAToken.IsSuccess = True Then
                     ' The expiry is restamped only when the portal returns a different token, so a
                     ' reused token keeps its first expiry. For example, a token obtained at
                     ' 10:00:00 shows 10:14:00.
@@ -106,7 +106,7 @@ Partial Public Class frmAssesseeIndex
                     Cursor = System.Windows.Forms.Cursors.Default
                 Else
                     Cursor = System.Windows.Forms.Cursors.Default
-                    ShowMessage(objTAToken.TxnOutcome)
+                    If IsNothing(objTAToken) = False Then ShowMessage(objTAToken.TxnOutcome)
                 End If
             End If
         Else
@@ -142,6 +142,7 @@ Partial Public Class frmAssesseeIndex
                 obj.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
                 ' The updater starts hidden with no arguments and is not waited on.
                 obj.Start()
+                obj.Dispose()
             End If
         Catch ex As Exception
 
