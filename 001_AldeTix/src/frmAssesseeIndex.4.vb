@@ -64,7 +64,10 @@ Partial Public Class frmAssesseeIndex
 
                 ' End stops the whole application right after the elevated installer starts, so
                 ' nothing after this line runs on that start.
-                Process.Start(ProcessDb)
+                Try
+                    Process.Start(ProcessDb)
+                Catch ex As Win32Exception
+                End Try
                 End
             Else
                 GalreRen_TDS.CreateApplicationSetting()
@@ -448,9 +451,9 @@ Partial Public Class frmAssesseeIndex
                 End If
 
             End If
+            frmApplicationSetting.radStandard.Text = "GalreRen e-TDS (Free Version)"
             frmApplicationSetting.ShowDialog()
             frmApplicationSetting.BringToFront()
-            frmApplicationSetting.radStandard.Text = "GalreRen e-TDS (Free Version)"
             frmApplicationSetting.radStandard.Checked = True
 
         End If
