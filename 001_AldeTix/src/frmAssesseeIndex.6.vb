@@ -109,12 +109,13 @@ Partial Public Class frmAssesseeIndex
     Private Sub txtTAN_Leave(sender As Object, e As EventArgs) Handles txtTAN.Leave
 
 
-        ' Only a failed CheckTAN changes the colour here, to LightPink. A passing number leaves
-        ' whatever colour the box had. The check runs on every exit from the field, including when
+        ' A failed CheckTAN changes the colour here to LightPink. A passing number restores
+        ' the resting colour. The check runs on every exit from the field, including when
         ' the text is empty.
         If CheckTAN(txtTAN.Text) = False Then
             txtTAN.BackColor = Color.LightPink
         Else
+            txtTAN.BackColor = Color.FromArgb(242, 236, 255)
         End If
     End Sub
 
