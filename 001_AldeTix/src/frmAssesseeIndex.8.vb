@@ -142,9 +142,9 @@ Partial Public Class frmAssesseeIndex
     End Sub
 
     Private Sub picSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picSearch.Click
-        ' Places the search menu 20 pixels below the top of picSearch. The icon's position inside
-        ' grpSearch is offset by grpSearch's own position.
-        ContextMenuStrip2.Show(grpSearch.Left + picSearch.Left, grpSearch.Top + picSearch.Top + 20)
+        ' Places the search menu 20 pixels below the top of picSearch. The position is given
+        ' relative to picSearch itself.
+        ContextMenuStrip2.Show(picSearch, New Point(0, 20))
     End Sub
 
     Private Sub picBG6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picBG6.Click
