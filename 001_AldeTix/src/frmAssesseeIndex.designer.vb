@@ -788,6 +788,7 @@ Partial Class frmAssesseeIndex
         Me.lnk194Q.TabIndex = 112
         Me.lnk194Q.TabStop = True
         Me.lnk194Q.Text = "Compliance Check for Section 206AB & 206CCA"
+        Me.lnk194Q.UseMnemonic = False
         Me.ToolTip1.SetToolTip(Me.lnk194Q, "Online filling for e-TDS/e-TCS Return (from e-Filing Portal)")
         '
         'GroupBox1
