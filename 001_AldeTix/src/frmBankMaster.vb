@@ -29,11 +29,13 @@ L0:
         Dim dtTDSBank As DataTable = Connect.GetTable(strTSql)
         Dim dRowcheck As DataRow
         ' Rows are read only up to the sheet's non-empty row count. A row whose hidden ID is 0
-        ' becomes a new record; any other row updates the record loaded with that ID.
+        ' and that holds some text becomes a new record; any other row updates the record loaded
+        ' with that ID.
         For i = 0 To sprBank_Sheet1.NonEmptyRowCount - 1
             ' Val turns an empty hidden ID cell into 0, which marks a row typed in but never
             ' saved.
             lID = Val(sprBank_Sheet1.Cells(i, 0).Value)
+            If lID = 0 And sprBank_Sheet1.Cells(i, 1).Text = "" And sprBank_Sheet1.Cells(i, 2).Text = "" And sprBank_Sheet1.Cells(i, 3).Text = "" And sprBank_Sheet1.Cells(i, 4).Text = "" Then Continue For
             If lID = 0 Then
                 dRowcheck = dtTDSBank.NewRow
             Else
