@@ -28,10 +28,12 @@ Partial Public Class frmChallan280
         objChallan("AssesseeNo") = Val(lblAssesseeNo.Text)
         objChallan("AY") = cboAY.Text
         objChallan("ChallanNo") = "280"
-        ' Dates are written as dd/MM/yyyy text. When a date does not parse, the column is left
-        ' untouched, so an existing row keeps its old value.
-        If IsDate(mskChallanDate.Text) Then
-            objChallan("ChallanDate") = CDate(mskChallanDate.Text).ToString("dd/MM/yyyy")
+        ' The challan date is read day first, as the box shows it, and stored as a date whatever
+        ' the machine's date order. When it does not parse, the column is left untouched, so an
+        ' existing row keeps its old value.
+        Dim dtChallanDate As Date
+        If Date.TryParseExact(mskChallanDate.Text, "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture, System.Globalization.DateTimeStyles.None, dtChallanDate) Then
+            objChallan("ChallanDate") = dtChallanDate
         End If
         objChallan("InstallmentNo") = Val(txtInstallmentNo.Text)
         ' Any selection other than corporation tax is saved as 0021. LoadChallan maps this back:
