@@ -324,6 +324,10 @@ Partial Public Class frmChallan280
 
         ' A new report document is loaded from the Reports folder on every click. Marks set for an
         ' earlier choice of options therefore never carry over.
+        If ReportToView IsNot Nothing Then
+            ReportToView.Close()
+            ReportToView.Dispose()
+        End If
         ReportToView = Nothing
         ReportToView = New CrystalDecisions.CrystalReports.Engine.ReportDocument()
         ReportToView.Load(System.Windows.Forms.Application.StartupPath & "\Reports\Challan280.rpt")
