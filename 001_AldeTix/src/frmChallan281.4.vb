@@ -259,6 +259,10 @@ Err_Resume:
         ' A fresh report document is loaded on every preview. Populate281 sets some fields only
         ' when an option is checked, so a reused document could keep marks from an earlier
         ' preview.
+        If Report.ReportToView IsNot Nothing Then
+            Report.ReportToView.Close()
+            Report.ReportToView.Dispose()
+        End If
         Report.ReportToView = Nothing
         Report.ReportToView = New CrystalDecisions.CrystalReports.Engine.ReportDocument
         Report.ReportToView.Load(Application.StartupPath & "\Reports\Challan281TY.rpt", CrystalDecisions.Shared.OpenReportMethod.OpenReportByDefault)
