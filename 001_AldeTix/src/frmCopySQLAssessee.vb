@@ -15,6 +15,7 @@ Public Class frmCopySQLAssessee
         fd.DefaultExt = ".bak"
         fd.Filter = "bak File (*.bak)|*.bak"
         If fd.ShowDialog() = DialogResult.Cancel Then
+            Me.Cursor = Cursors.Default
             Exit Sub
         End If
         sprAssesseeImport_Sheet1.ClearRange(0, 0, sprAssesseeImport_Sheet1.RowCount, sprAssesseeImport_Sheet1.ColumnCount, True)
@@ -22,19 +23,23 @@ Public Class frmCopySQLAssessee
         txtFolder.Text = fd.FileName
         If Trim(txtFolder.Text) = "" Then
             MsgBox("Please specify the Path from which you want to restore the data.", MsgBoxStyle.Information)
+            Me.Cursor = Cursors.Default
             Exit Sub
         End If
         If UCase(Microsoft.VisualBasic.Right(txtFolder.Text, 4)) <> ".BAK" Then
             MsgBox("Not a valid backup file.", MsgBoxStyle.Information)
+            Me.Cursor = Cursors.Default
             Exit Sub
         End If
         If Dir(txtFolder.Text) = "" Then
             MsgBox("File Not Exist.", MsgBoxStyle.Information)
+            Me.Cursor = Cursors.Default
             Exit Sub
         Else
             lblImport.Text = "Please Wait Data is Importiing"
         End If
         TempConnectionString = strRegConnectionString.Replace("GalreRenTDS", "master")
+        If cnTemp IsNot Nothing Then cnTemp.Close()
         cnTemp = New SqlClient.SqlConnection(TempConnectionString)
         cnTemp.Open()
         Dim MyCommand As String = "SELECT * FROM sys.databases WHERE name = 'TempGalreRen'"
@@ -96,6 +101,7 @@ Public Class frmCopySQLAssessee
         On Error GoTo L0
         CheckDatabaseConnection()
         TempConnectionString = strRegConnectionString.Replace("GalreRenTDS", "TempGalreRen")
+        If cnTemp IsNot Nothing Then cnTemp.Close()
         cnTemp = New SqlClient.SqlConnection(TempConnectionString)
         cnTemp.Open()
         Dim x As String
@@ -117,6 +123,10 @@ L0:
         cmd.Parameters.AddWithValue("@TAN", Trim(sprAssesseeImport_Sheet1.Cells(intRow, 2).Text))
         cmd.Parameters.AddWithValue("@PAN", Trim(sprAssesseeImport_Sheet1.Cells(intRow, 3).Text))
     End Sub
+    Private Function FYFilter() As String
+        If cboFY.Text = "All" Then Return "1=1"
+        Return "FY='" & cboFY.Text & "'"
+    End Function
     Private Sub sprAssesseeImport_CellDoubleClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles sprAssesseeImport.CellDoubleClick
         CheckDatabaseConnection()
         Dim x As String
@@ -207,29 +217,29 @@ L0:
                                 Case "TDS_Bank"
                                     x = "select * from TDS_Bank where AssesseeNo=" & TempBackupAssesseeNo & ""
                                 Case "TDS_Form24G"
-                                    x = "select * from TDS_Form24G where AssesseeNo=" & TempBackupAssesseeNo & " and FY='" & cboFY.Text & "'"
+                                    x = "select * from TDS_Form24G where AssesseeNo=" & TempBackupAssesseeNo & " and " & FYFilter()
                                 Case "TDS_Form24GDetails"
-                                    x = "select * from TDS_Form24GDetails where AssesseeNo=" & TempBackupAssesseeNo & " and FY='" & cboFY.Text & "'"
+                                    x = "select * from TDS_Form24GDetails where AssesseeNo=" & TempBackupAssesseeNo & " and " & FYFilter()
                                 Case "TDS_Form24GRevised"
-                                    x = "select * from TDS_Form24GRevised where AssesseeNo=" & TempBackupAssesseeNo & " and FY='" & cboFY.Text & "'"
+                                    x = "select * from TDS_Form24GRevised where AssesseeNo=" & TempBackupAssesseeNo & " and " & FYFilter()
                                 Case "TDS_ReturnDetails"
                                     x = "Select count(*) From TDS_ReturnDetails where AssesseeNo=" & GalreRenAssesseeNo & ""
                                     Dim Returncmd As New SqlClient.SqlCommand(x, cnTPTDS)
                                     Dim ReturnrdExist As Integer = Returncmd.ExecuteScalar()
                                     If ReturnrdExist > 0 Then
-                                        x = "Select * from TDS_ReturnDetails where AssesseeNo=" & TempBackupAssesseeNo & " and FY='" & cboFY.Text & "'"
+                                        x = "Select * from TDS_ReturnDetails where AssesseeNo=" & TempBackupAssesseeNo & " and " & FYFilter()
                                     Else
                                         x = "Select * from TDS_ReturnDetails where AssesseeNo=" & TempBackupAssesseeNo & ""
                                     End If
                                 Case "TDS_TDSAuthority"
                                     x = "select * from TDS_TDSAuthority where AssesseeNo=" & TempBackupAssesseeNo & ""
                                 Case "TDS_TDSOtherSalDetails"
-                                    x = "select * from TDS_TDSOtherSalDetails where AssesseeNo=" & TempBackupAssesseeNo & " and FY='" & cboFY.Text & "'"
+                                    x = "select * from TDS_TDSOtherSalDetails where AssesseeNo=" & TempBackupAssesseeNo & " and " & FYFilter()
                                 Case Else
                                     If cboQuarter.Text = "All" Then
-                                        x = "select * from " & dtTempGalreRenTable.Rows(ctr1).Item("FormName").ToString() & " where AssesseeNo=" & TempBackupAssesseeNo & " and FY='" & cboFY.Text & "' and Quarter in('Q1','Q2','Q3','Q4')"
+                                        x = "select * from " & dtTempGalreRenTable.Rows(ctr1).Item("FormName").ToString() & " where AssesseeNo=" & TempBackupAssesseeNo & " and " & FYFilter() & " and Quarter in('Q1','Q2','Q3','Q4')"
                                     Else
-                                        x = "select * from " & dtTempGalreRenTable.Rows(ctr1).Item("FormName").ToString() & " where AssesseeNo=" & TempBackupAssesseeNo & " and FY='" & cboFY.Text & "' and Quarter='" & cboQuarter.Text & "'"
+                                        x = "select * from " & dtTempGalreRenTable.Rows(ctr1).Item("FormName").ToString() & " where AssesseeNo=" & TempBackupAssesseeNo & " and " & FYFilter() & " and Quarter='" & cboQuarter.Text & "'"
                                     End If
                             End Select
                         End If
@@ -245,19 +255,19 @@ L0:
                                 Case "TDS_Bank"
                                     x = "Delete from TDS_Bank where AssesseeNo=" & GalreRenAssesseeNo & ""
                                 Case "TDS_Form24G"
-                                    x = "Delete from TDS_Form24G where AssesseeNo=" & GalreRenAssesseeNo & " and FY='" & cboFY.Text & "'"
+                                    x = "Delete from TDS_Form24G where AssesseeNo=" & GalreRenAssesseeNo & " and " & FYFilter()
                                 Case "TDS_Form24GDetails"
-                                    x = "Delete from TDS_Form24GDetails where AssesseeNo=" & GalreRenAssesseeNo & " and FY='" & cboFY.Text & "'"
+                                    x = "Delete from TDS_Form24GDetails where AssesseeNo=" & GalreRenAssesseeNo & " and " & FYFilter()
                                 Case "TDS_Form24GRevised"
-                                    x = "Delete from TDS_Form24GRevised where AssesseeNo=" & GalreRenAssesseeNo & " and FY='" & cboFY.Text & "'"
+                                    x = "Delete from TDS_Form24GRevised where AssesseeNo=" & GalreRenAssesseeNo & " and " & FYFilter()
                                 Case "TDS_TDSOtherSalDetails"
-                                    x = "delete from TDS_TDSOtherSalDetails where AssesseeNo=" & GalreRenAssesseeNo & " and FY='" & cboFY.Text & "'"
+                                    x = "delete from TDS_TDSOtherSalDetails where AssesseeNo=" & GalreRenAssesseeNo & " and " & FYFilter()
                                 Case "TDS_ReturnDetails"
                                     x = "Select count(*) From TDS_ReturnDetails where AssesseeNo=" & GalreRenAssesseeNo & ""
                                     Dim Returncmd As New SqlClient.SqlCommand(x, cnTPTDS)
                                     Dim ReturnrdExist As Integer = Returncmd.ExecuteScalar()
                                     If ReturnrdExist > 0 Then
-                                        x = "Delete from TDS_ReturnDetails where AssesseeNo=" & GalreRenAssesseeNo & " and FY='" & cboFY.Text & "'"
+                                        x = "Delete from TDS_ReturnDetails where AssesseeNo=" & GalreRenAssesseeNo & " and " & FYFilter()
                                     Else
                                         x = "Delete from TDS_ReturnDetails where AssesseeNo=" & GalreRenAssesseeNo & ""
                                     End If
@@ -265,13 +275,16 @@ L0:
                                     x = "Delete from TDS_TDSAuthority where AssesseeNo=" & GalreRenAssesseeNo & ""
                                 Case Else
                                     If cboQuarter.Text = "All" Then
-                                        x = "Delete from " & dtTempGalreRenTable.Rows(ctr1).Item("FormName").ToString() & " where AssesseeNo=" & GalreRenAssesseeNo & " and FY='" & cboFY.Text & "' and Quarter  in('Q1','Q2','Q3','Q4')"
+                                        x = "Delete from " & dtTempGalreRenTable.Rows(ctr1).Item("FormName").ToString() & " where AssesseeNo=" & GalreRenAssesseeNo & " and " & FYFilter() & " and Quarter  in('Q1','Q2','Q3','Q4')"
                                     Else
-                                        x = "Delete from " & dtTempGalreRenTable.Rows(ctr1).Item("FormName").ToString() & " where AssesseeNo=" & GalreRenAssesseeNo & " and FY='" & cboFY.Text & "' and Quarter='" & cboQuarter.Text & "'"
+                                        x = "Delete from " & dtTempGalreRenTable.Rows(ctr1).Item("FormName").ToString() & " where AssesseeNo=" & GalreRenAssesseeNo & " and " & FYFilter() & " and Quarter='" & cboQuarter.Text & "'"
                                     End If
                             End Select
                         End If
+                        Dim tran As SqlClient.SqlTransaction = cnTPTDS.BeginTransaction()
+                        Try
                         SQLTempCommand = New SqlClient.SqlCommand(x, cnTPTDS)
+                        SQLTempCommand.Transaction = tran
                         SQLTempCommand.ExecuteNonQuery()
                         ' Fpr backup
                         If dtTempGalreRenTable.Rows(ctr1).Item("FormName").ToString().Contains("-") Or dtTempGalreRenTable.Rows(ctr1).Item("FormName").ToString().Contains("Computation") Then
@@ -291,6 +304,7 @@ L0:
                                 Case "TDS_ReturnDetails"
                                     x = "Select count(*) From TDS_ReturnDetails where AssesseeNo=" & GalreRenAssesseeNo & ""
                                     Dim Returncmd As New SqlClient.SqlCommand(x, cnTPTDS)
+                                    Returncmd.Transaction = tran
                                     Dim ReturnrdExist As Integer = Returncmd.ExecuteScalar()
                                     If ReturnrdExist > 0 Then
                                         x = "Select * from TDS_ReturnDetails where AssesseeNo=" & GalreRenAssesseeNo & " and FY='" & cboFY.Text & "'"
@@ -310,6 +324,7 @@ L0:
                             End Select
                         End If
                         GalreRenDa = New SqlClient.SqlDataAdapter(x, cnTPTDS)
+                        GalreRenDa.SelectCommand.Transaction = tran
                         dtGalreRenTable = New DataTable
                         GalreRenDa.Fill(dtGalreRenTable)
                         For intRow = 0 To newsqlDataTable.Rows.Count - 1
@@ -329,8 +344,16 @@ L0:
                         Next
                         Dim newcmd As New SqlClient.SqlCommandBuilder
                         Dim TaxProda1 As New SqlClient.SqlDataAdapter(x, cnTPTDS)
+                        TaxProda1.SelectCommand.Transaction = tran
                         newcmd = New SqlClient.SqlCommandBuilder(TaxProda1)
                         TaxProda1.Update(dtGalreRenTable)
+                        tran.Commit()
+                        Catch ex As Exception
+                            tran.Rollback()
+                            MsgBox(ex.Message, MsgBoxStyle.Information)
+                            Me.Cursor = Cursors.Default
+                            Exit Sub
+                        End Try
                     Else
                         sqlTempReader.Close()
                     End If
@@ -398,29 +421,29 @@ L0:
                                 Case "TDS_Bank"
                                     x = "select * from TDS_Bank where AssesseeNo=" & TempBackupAssesseeNo & ""
                                 Case "TDS_Form24G"
-                                    x = "select * from TDS_Form24G where AssesseeNo=" & TempBackupAssesseeNo & " and FY='" & cboFY.Text & "'"
+                                    x = "select * from TDS_Form24G where AssesseeNo=" & TempBackupAssesseeNo & " and " & FYFilter()
                                 Case "TDS_Form24GDetails"
-                                    x = "select * from TDS_Form24GDetails where AssesseeNo=" & TempBackupAssesseeNo & " and FY='" & cboFY.Text & "'"
+                                    x = "select * from TDS_Form24GDetails where AssesseeNo=" & TempBackupAssesseeNo & " and " & FYFilter()
                                 Case "TDS_Form24GRevised"
-                                    x = "select * from TDS_Form24GRevised where AssesseeNo=" & TempBackupAssesseeNo & " and FY='" & cboFY.Text & "'"
+                                    x = "select * from TDS_Form24GRevised where AssesseeNo=" & TempBackupAssesseeNo & " and " & FYFilter()
                                 Case "TDS_ReturnDetails"
                                     x = "Select count(*) From TDS_ReturnDetails where AssesseeNo=" & GalreRenAssesseeNo & ""
                                     Dim Returncmd As New SqlClient.SqlCommand(x, cnTPTDS)
                                     Dim ReturnrdExist As Integer = Returncmd.ExecuteScalar()
                                     If ReturnrdExist > 0 Then
-                                        x = "Select * from TDS_ReturnDetails where AssesseeNo=" & TempBackupAssesseeNo & " and FY='" & cboFY.Text & "'"
+                                        x = "Select * from TDS_ReturnDetails where AssesseeNo=" & TempBackupAssesseeNo & " and " & FYFilter()
                                     Else
                                         x = "Select * from TDS_ReturnDetails where AssesseeNo=" & TempBackupAssesseeNo & ""
                                     End If
                                 Case "TDS_TDSAuthority"
                                     x = "select * from TDS_TDSAuthority where AssesseeNo=" & TempBackupAssesseeNo & ""
                                 Case "TDS_TDSOtherSalDetails"
-                                    x = "select * from TDS_TDSOtherSalDetails where AssesseeNo=" & TempBackupAssesseeNo & " and FY='" & cboFY.Text & "'"
+                                    x = "select * from TDS_TDSOtherSalDetails where AssesseeNo=" & TempBackupAssesseeNo & " and " & FYFilter()
                                 Case Else
                                     If cboQuarter.Text = "All" Then
-                                        x = "select * from " & dtTempGalreRenTable.Rows(ctr1).Item("FormName").ToString() & " where AssesseeNo=" & TempBackupAssesseeNo & " and FY='" & cboFY.Text & "' and Quarter in('Q1','Q2','Q3','Q4')"
+                                        x = "select * from " & dtTempGalreRenTable.Rows(ctr1).Item("FormName").ToString() & " where AssesseeNo=" & TempBackupAssesseeNo & " and " & FYFilter() & " and Quarter in('Q1','Q2','Q3','Q4')"
                                     Else
-                                        x = "select * from " & dtTempGalreRenTable.Rows(ctr1).Item("FormName").ToString() & " where AssesseeNo=" & TempBackupAssesseeNo & " and FY='" & cboFY.Text & "' and Quarter='" & cboQuarter.Text & "'"
+                                        x = "select * from " & dtTempGalreRenTable.Rows(ctr1).Item("FormName").ToString() & " where AssesseeNo=" & TempBackupAssesseeNo & " and " & FYFilter() & " and Quarter='" & cboQuarter.Text & "'"
                                     End If
                             End Select
                         End If
@@ -462,7 +485,7 @@ L0:
                                     End If
                             End Select
                         End If
-                        SQLTempCommand = New SqlClient.SqlCommand(x, cnTemp)
+                        SQLTempCommand = New SqlClient.SqlCommand(x, cnTPTDS)
                         SQLTempCommand.ExecuteNonQuery()
                         If dtTempGalreRenTable.Rows(ctr1).Item("FormName").ToString().Contains("-") Or dtTempGalreRenTable.Rows(ctr1).Item("FormName").ToString().Contains("Computation") Then
                             x = "select * from [" & dtTempGalreRenTable.Rows(ctr1).Item("FormName").ToString() & "] where AssesseeNo=-1"
