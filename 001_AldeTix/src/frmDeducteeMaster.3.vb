@@ -18,7 +18,7 @@ Partial Public Class frmDeducteeMaster
 #End Region
 
     Private Sub LoginTOTraces()
-        On Error Resume Next
+        On Error GoTo Err
         Me.Cursor = Cursors.Default
 
         Dim i As Integer
@@ -47,7 +47,7 @@ Partial Public Class frmDeducteeMaster
         End If
 
 
-        On Error Resume Next
+        On Error GoTo Err
         Me.Cursor = Cursors.WaitCursor
 
         WebBrowser1.Left = 0
@@ -174,6 +174,7 @@ repeat:
                         Exit Sub
                     End If
                 End If
+                Application.DoEvents()
                 GoTo repeat
             End If
         End If
