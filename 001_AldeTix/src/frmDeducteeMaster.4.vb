@@ -25,6 +25,9 @@ Partial Public Class frmDeducteeMaster
         ' again after each batch of 80.
         If strLoginUserID = "" Or strLoginPassword = "" Then
             MsgBox("You are not register user on www.tdscpc.gov.in with your TAN. If you are register then provide LoginID and Password on Main Index", MsgBoxStyle.Information)
+            WebBrowser1.Width = 2000
+            WebBrowser1.Height = 2000
+            blnOnlyPANVerification = False
             Exit Sub
         End If
         ' From here on a failing statement is skipped and the loop goes on, so one bad row does
@@ -111,6 +114,8 @@ Partial Public Class frmDeducteeMaster
                     ' ended.
                     blnPANVerificationProcess = False
                     blnOnlyPANVerification = False
+                    Me.Cursor = Cursors.Default
+                    blnStop = False
                     Exit Sub
                 End If
             End If
@@ -194,6 +199,8 @@ L1:
 
                     blnPANVerificationProcess = False
                     blnOnlyPANVerification = False
+                    Me.Cursor = Cursors.Default
+                    blnStop = False
                     Exit Sub
                 End If
             End If
