@@ -58,10 +58,13 @@ Partial Public Class frmDeducteeMaster
         ' NonEmptyRowCount is read once when the loop starts, so rows added during the run are not
         ' checked.
         For lnRow = 0 To sprDeducteeMaster_Sheet1.NonEmptyRowCount - 1
-            ' blnStop is checked once per row. Leaving here skips the SaveData call and the flag
-            ' resets done at the end.
+            ' blnStop is checked once per row. Leaving here clears the flags and saves the rows
+            ' checked so far, as done at the end.
             If blnStop Then
                 Me.Cursor = Cursors.Default
+                blnPANVerificationProcess = False
+                blnAskbeforeChangingName = False
+                SaveData()
                 Exit Sub
             End If
             ' Column 1 is the verified flag set by VerifyPAN, so rows already verified are skipped
@@ -232,8 +235,11 @@ L1:
 
         driver.PerformRadioClickById("clickGo1")
 
-        Do While driver.CheckForControlByXpath("//*[@id='name']")
-            If driver.CheckForControlByXpath("//*[@id='name']") Then Exit Do
+        ' Waits for the result, at most about 30 seconds.
+        Dim intWait As Integer = 0
+        Do Until driver.CheckForControlByXpath("//*[@id='name']") Or intWait >= 60
+            System.Threading.Thread.Sleep(500)
+            intWait += 1
         Loop
         System.Threading.Thread.Sleep(2000)
 
