@@ -78,8 +78,11 @@ Partial Public Class frmDeducteeMaster
         Next
 
         Dim strMessage As String = ""
+        Err.Clear()
         strMessage = WebBrowser1.Document.Body.InnerText
-        ' A non-empty error summary on the reply page is treated as a failed check below.
+        Dim blnReplyRead As Boolean = (Err.Number = 0 AndAlso strMessage <> "" AndAlso WebBrowser1.Document.All("err_Summary") IsNot Nothing)
+        ' A non-empty error summary on the reply page, or a reply that could not be read, is
+        ' treated as a failed check below.
         Dim strStatus As String = WebBrowser1.Document.All("err_Summary").innerText.ToString
         ' Pink marks a failed check. Green also ticks column 1, and that tick is what
         ' SaveDeducteeMaster stores as PANVerified. The colours themselves are never saved. A
@@ -88,7 +91,7 @@ Partial Public Class frmDeducteeMaster
             sprDeducteeMaster_Sheet1.Cells(lnRow, 4).BackColor = Color.LightPink
             sprDeducteeMaster_Sheet1.Cells(lnRow, 5).BackColor = Color.LightPink
         Else
-            If Not String.IsNullOrEmpty(strStatus) Then
+            If Not String.IsNullOrEmpty(strStatus) Or Not blnReplyRead Then
                 sprDeducteeMaster_Sheet1.Cells(lnRow, 4).BackColor = Color.LightPink
                 sprDeducteeMaster_Sheet1.Cells(lnRow, 5).BackColor = Color.LightPink
             Else
@@ -236,7 +239,7 @@ Partial Public Class frmDeducteeMaster
             Else
                 rowTemp("InoperativePAN") = 0
             End If
-            If lnID = 0 Then dtTemp.Rows.Add(rowTemp)
+            If rowTemp.RowState = DataRowState.Detached Then dtTemp.Rows.Add(rowTemp)
         Next
 
         ' Reached only if every row was copied without error. Any error jumps to L1, so nothing
