@@ -31,10 +31,14 @@ Partial Public Class frmDeducteeMaster
         If txtDBPath.Text = "" Then
             Exit Sub
         End If
+        Dim cnPayroll As OleDb.OleDbConnection = Nothing
+        Dim cnPayrollServer As OleDb.OleDbConnection = Nothing
+        Dim cnFormsServer As OleDb.OleDbConnection = Nothing
+        Dim drTemp As OleDb.OleDbDataReader = Nothing
         If MsgBox("This will import the Deductee Master from Database Path " & txtDBPath.Text & " as set in TaxPro Confuguration Manager. Do you want to Continue?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-            Dim cnPayroll As New OleDb.OleDbConnection
-            Dim cnPayrollServer As New OleDb.OleDbConnection
-            Dim cnFormsServer As New OleDb.OleDbConnection
+            cnPayroll = New OleDb.OleDbConnection
+            cnPayrollServer = New OleDb.OleDbConnection
+            cnFormsServer = New OleDb.OleDbConnection
             Dim strConnectString As String
 
             strConnectString = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & txtDBPath.Text & "\Assessee.mdb;Jet OLEDB:Database Password=ASSESSEE_DB_PASSWORD_PLACEHOLDER;"
@@ -65,7 +69,6 @@ Partial Public Class frmDeducteeMaster
             ' Val turns a non-numeric label into 0, so the query then asks for AssesseeNo=0.
             strsql = "Select * From DeducteeDetails Where AssesseeNo=" & Val(frmAssesseeIndex.lblOldAssesseeNo.Text).ToString
             cmPayroll = New OleDb.OleDbCommand(strsql, cnPayrollServer)
-            Dim drTemp As OleDb.OleDbDataReader
             drTemp = cmPayroll.ExecuteReader()
             Do While drTemp.Read()
                 dr = dt.NewRow
@@ -130,13 +133,17 @@ Partial Public Class frmDeducteeMaster
             drTemp.Close()
             cmPayroll = Nothing
 
-            UpdateDataSet(strsql, dt)
+            UpdateDataSet("Select * From TDS_DeducteeDetails Where AssesseeNo = " & lnAssesseeNo.ToString, dt)
             MsgBox("Data Imported Successfully")
             ' The import has saved the rows, so the reloaded grid starts with no unsaved changes.
             blnChange = False
             Call LoadDeducteeMaster("")
         End If
 L0:
+        If drTemp IsNot Nothing AndAlso Not drTemp.IsClosed Then drTemp.Close()
+        If cnPayroll IsNot Nothing Then cnPayroll.Close()
+        If cnPayrollServer IsNot Nothing Then cnPayrollServer.Close()
+        If cnFormsServer IsNot Nothing Then cnFormsServer.Close()
         Exit Sub
 L2:
         MsgBox("frmImportAssessee - btnImportData_Click : " & vbCrLf & Err.Description)
@@ -224,6 +231,7 @@ L1:
             sprDeducteeMaster_Sheet1.Cells(i, 1).Value = True
             ' Every row gets the same current local time as text.
             sprDeducteeMaster_Sheet1.Cells(i, 24).Text = Date.Now.ToString
+            blnChange = True
         Next
     End Sub
 
@@ -313,6 +321,7 @@ L1:
                     WebBrowser1.Width = 2000
                     WebBrowser1.Height = 2000
                     blnOnlyPANVerification = False
+                    Cursor = Cursors.Default
                     Exit Sub
                 End If
             End If
