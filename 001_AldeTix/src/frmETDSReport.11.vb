@@ -167,12 +167,12 @@ Partial Public Class frmETDSReport
                     ' data lines.
                     StrDisplay = ""
                     For j As Long = 0 To dtReportQ1.Columns.Count - 1
-                        If StrDisplay = "" Then
+                        If j = 0 Then
                             ' A DBNull value becomes an empty field, which keeps later values in
                             ' their columns.
-                            StrDisplay = dtReportQ1.Rows(i).ItemArray(j).ToString()
+                            StrDisplay = CsvField(dtReportQ1.Rows(i).ItemArray(j))
                         Else
-                            StrDisplay = StrDisplay + "," + dtReportQ1.Rows(i).ItemArray(j).ToString()
+                            StrDisplay = StrDisplay + "," + CsvField(dtReportQ1.Rows(i).ItemArray(j))
                         End If
                     Next
                     wr.WriteLine(StrDisplay)
@@ -188,10 +188,10 @@ Partial Public Class frmETDSReport
                 For k As Long = 0 To dtReportQ2.Rows.Count - 1
                     StrDisplay = ""
                     For m As Long = 0 To dtReportQ2.Columns.Count - 1
-                        If StrDisplay = "" Then
-                            StrDisplay = dtReportQ2.Rows(k).ItemArray(m).ToString()
+                        If m = 0 Then
+                            StrDisplay = CsvField(dtReportQ2.Rows(k).ItemArray(m))
                         Else
-                            StrDisplay = StrDisplay + "," + dtReportQ2.Rows(k).ItemArray(m).ToString()
+                            StrDisplay = StrDisplay + "," + CsvField(dtReportQ2.Rows(k).ItemArray(m))
                         End If
                     Next
                     wr.WriteLine(StrDisplay)
@@ -203,10 +203,10 @@ Partial Public Class frmETDSReport
                 For k As Long = 0 To dtReportQ3.Rows.Count - 1
                     StrDisplay = ""
                     For m As Long = 0 To dtReportQ3.Columns.Count - 1
-                        If StrDisplay = "" Then
-                            StrDisplay = dtReportQ3.Rows(k).ItemArray(m).ToString()
+                        If m = 0 Then
+                            StrDisplay = CsvField(dtReportQ3.Rows(k).ItemArray(m))
                         Else
-                            StrDisplay = StrDisplay + "," + dtReportQ3.Rows(k).ItemArray(m).ToString()
+                            StrDisplay = StrDisplay + "," + CsvField(dtReportQ3.Rows(k).ItemArray(m))
                         End If
                     Next
                     wr.WriteLine(StrDisplay)
@@ -218,10 +218,10 @@ Partial Public Class frmETDSReport
                 For k As Long = 0 To dtReportQ4.Rows.Count - 1
                     StrDisplay = ""
                     For m As Long = 0 To dtReportQ4.Columns.Count - 1
-                        If StrDisplay = "" Then
-                            StrDisplay = dtReportQ4.Rows(k).ItemArray(m).ToString()
+                        If m = 0 Then
+                            StrDisplay = CsvField(dtReportQ4.Rows(k).ItemArray(m))
                         Else
-                            StrDisplay = StrDisplay + "," + dtReportQ4.Rows(k).ItemArray(m).ToString()
+                            StrDisplay = StrDisplay + "," + CsvField(dtReportQ4.Rows(k).ItemArray(m))
                         End If
                     Next
                     wr.WriteLine(StrDisplay)
@@ -235,5 +235,13 @@ Partial Public Class frmETDSReport
 
         End If
     End Sub
+
+    Private Function CsvField(value As Object) As String
+        Dim s As String = value.ToString()
+        If s.IndexOfAny(New Char() {","c, """"c, ControlChars.Cr, ControlChars.Lf}) >= 0 Then
+            Return """" & s.Replace("""", """""") & """"
+        End If
+        Return s
+    End Function
 
 End Class
