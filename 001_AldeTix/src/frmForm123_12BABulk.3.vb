@@ -111,6 +111,10 @@ Partial Public Class frmForm123_12BABulk
 
         ' A new ReportDocument is made on every preview, so data sources and text from an earlier
         ' preview are not carried over.
+        If ReportToView IsNot Nothing Then
+            ReportToView.Close()
+            ReportToView.Dispose()
+        End If
         ReportToView = Nothing
         ReportToView = New ReportDocument
 
