@@ -40,11 +40,11 @@ Partial Public Class frmForm123_12BABulk
             CheckForm123_12BABulkMasterTable()
             CheckForm123_12BABulkDetailsTable()
             'Delete Details
-            strSql = "Delete From TDS_Form123_12BABulkDetails Where AssesseeNo =" & lblAssesseeNo.Text & " and FY='" & txtFY.Text & "' And LinkID IN (Select  LinkId From TDS_Form123_12BABulkMaster Where AssesseeNo =" & lblAssesseeNo.Text & " and FY='" & txtFY.Text & "' )"
+            strSql = "Delete From TDS_Form123_12BABulkDetails Where AssesseeNo =" & lblAssesseeNo.Text & " and FY='" & SqlTextLiteral(txtFY.Text) & "' And LinkID IN (Select  LinkId From TDS_Form123_12BABulkMaster Where AssesseeNo =" & lblAssesseeNo.Text & " and FY='" & SqlTextLiteral(txtFY.Text) & "' )"
             Connect.RunSql(strSql)
 
             'DeleteMaster
-            strSql = "Delete From TDS_Form123_12BABulkMaster Where AssesseeNo =" & lblAssesseeNo.Text & " and FY='" & txtFY.Text & "'"
+            strSql = "Delete From TDS_Form123_12BABulkMaster Where AssesseeNo =" & lblAssesseeNo.Text & " and FY='" & SqlTextLiteral(txtFY.Text) & "'"
             Connect.RunSql(strSql)
             'Fetch data from Transaction Table
             If TaxPro_TDS.blnIsMySql = False Then
@@ -491,8 +491,7 @@ Partial Public Class frmForm123_12BABulk
     Private Sub btnBrowse_Click(sender As Object, e As EventArgs) Handles btnBrowse.Click
         On Error Resume Next
         Dim fdlg As New FolderBrowserDialog
-        fdlg.ShowDialog()
-        txtExportPath.Text = fdlg.SelectedPath
+        If fdlg.ShowDialog() = DialogResult.OK Then txtExportPath.Text = fdlg.SelectedPath
     End Sub
 
     Private Sub lnkDownloadTemplate_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkDownloadTemplate.LinkClicked
