@@ -45,13 +45,14 @@ Partial Public Class frmForm123_12BABulk
         srStreamReader = System.IO.File.OpenText(ofdApplicationFormImport.FileName)
         ' The file is opened before this question, but nothing is deleted until the answer is Yes.
         ' Answering No leaves both tables as they were.
-        If MsgBox("This will clear the Form 12BA Master and its Details Table and " & "Fill from the File you are importing." & vbCrLf & "Do you want to continue?", MsgBoxStyle.Information + MsgBoxStyle.YesNo, "GalreRen e-TDS") = vbNo Then Exit Sub
+        If MsgBox("This will clear the Form 12BA Master and its Details Table and " & "Fill from the File you are importing." & vbCrLf & "Do you want to continue?", MsgBoxStyle.Information + MsgBoxStyle.YesNo, "GalreRen e-TDS") = vbNo Then srStreamReader.Close() : Exit Sub
         strSQLMaster = "TDS_Form123_12BABulkMaster"
 
         CheckDatabaseConnection()
 
         lngCntr = 0
         lblStatus.Visible = True
+        Try
         Do While srStreamReader.EndOfStream <> True
             strString = srStreamReader.ReadLine
             ' The old rows for this assessee and FY are deleted as soon as the first line is read,
@@ -85,12 +86,12 @@ Partial Public Class frmForm123_12BABulk
                 ' The import stops at the first line whose name field is blank and whose second
                 ' field is exactly empty, and later lines are never read. A second field made of
                 ' spaces does not stop it; that line fails the PAN check below and is skipped.
-                If arrStrData(0).Trim = "" And arrStrData(1) = "" Then Exit Do  'Normally Last Record which is NULL - Exit Loop
+                If arrStrData(0).Trim = "" AndAlso lngRowCount > 1 AndAlso arrStrData(1) = "" Then Exit Do  'Normally Last Record which is NULL - Exit Loop
                 If lngRowCount > 0 Then
                     ' A line becomes an employee only when the name is not blank and the trimmed
                     ' PAN is exactly 10 characters. Other lines are skipped without a message and
                     ' do not use up a SrNo.
-                    If arrStrData(0).Trim <> "" And arrStrData(1).Trim.Length = 10 Then
+                    If arrStrData(0).Trim <> "" AndAlso lngRowCount > 1 AndAlso arrStrData(1).Trim.Length = 10 Then
                         drowM = objDataTableM.NewRow()
                         lblStatus.Text = "Importing Rec. No." & lngSrNo.ToString
                         ' DoEvents lets the status label repaint during a long import. It also
@@ -580,6 +581,9 @@ Partial Public Class frmForm123_12BABulk
             End If
             lngCntr = lngCntr + 1
         Loop
+        Finally
+            srStreamReader.Close()
+        End Try
         lblStatus.Text = "Please wait loading updated records.."
         ' The grid is reloaded from the database, so it shows only what was actually saved.
         LoadForm123_12BABulkMaster()
