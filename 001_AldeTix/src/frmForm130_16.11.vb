@@ -597,9 +597,12 @@ Partial Public Class frmForm130_16
             ' VI-A rows.
             Connect.UpdateDataSet(StrOtherDed10Type, dtTraces_Form16PartBSchesule80GDetails)
 
-            ' The part B row is added to the table only after every field has been set.
-            dtTraces_Form_16PartBDetails.Rows.Add(drdr16)
-            Connect.UpdateDataSet(StrType, dtTraces_Form_16PartBDetails)
+            ' The part B row is added to the table only after every field has been set. Only the
+            ' pass that adds it saves it; a later pass finds it already in the table.
+            If drdr16.RowState = DataRowState.Detached Then
+                dtTraces_Form_16PartBDetails.Rows.Add(drdr16)
+                Connect.UpdateDataSet(StrType, dtTraces_Form_16PartBDetails)
+            End If
             Connect.UpdateDataSet(StrChapVIAType, dtTraces_16PartBChapVIADetails)
         Next
 L40:
