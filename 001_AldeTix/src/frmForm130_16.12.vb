@@ -337,12 +337,13 @@ Partial Public Class frmForm130_16
     End Sub
 
     Private Sub cmdBrowse_Click(sender As Object, e As EventArgs) Handles cmdBrowse.Click
-        ' Errors raised while showing the dialog are passed over. The dialog result is not
-        ' checked, so SelectedPath is copied whether the user picks OK or Cancel.
+        ' Errors raised while showing the dialog are passed over. SelectedPath is copied only
+        ' when the user picks OK, so Cancel keeps the existing path.
         On Error Resume Next
         Dim fd As New FolderBrowserDialog
-        fd.ShowDialog()
-        txtPath.Text = fd.SelectedPath
+        If fd.ShowDialog() = DialogResult.OK Then
+            txtPath.Text = fd.SelectedPath
+        End If
     End Sub
 
     Private Sub cmdExit_Click(sender As Object, e As EventArgs) Handles cmdExit.Click
