@@ -25,6 +25,7 @@ Partial Public Class frmForm130_16
 
         ' A fresh ReportDocument is loaded before Populate16Traces because that method sets
         ' sections and data sources on ReportToView.
+        If ReportToView IsNot Nothing Then ReportToView.Dispose()
         ReportToView = Nothing
         ReportToView = New ReportDocument
         ReportToView.Load(Application.StartupPath + "\Reports\Form16FY201819.rpt")
@@ -303,7 +304,7 @@ ErrPart:
 
         ' An empty path also fails this check.
         If System.IO.Directory.Exists(txtPath.Text) = False Then
-            MsgBox("Path does not exists. Please give correct Path", MsgBoxStyle.Information + MsgBoxStyle.Critical, MsgBoxStyle.OkOnly)
+            MsgBox("Path does not exists. Please give correct Path", MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
             Exit Sub
         End If
@@ -328,6 +329,7 @@ ErrPart:
                 blnMarginChange = False
             End If
 
+            If ReportToView IsNot Nothing Then ReportToView.Dispose()
             ReportToView = Nothing
             ReportToView = New ReportDocument
             ReportToView.Load(Application.StartupPath + "\Reports\Form16FY201819.rpt")
@@ -407,6 +409,7 @@ ErrPart:
         ' Check for valid or invalid existing certificate
         If myCertificates.Count = 0 Then
             MessageBox.Show("You don't have any valid digital certificate installed. Digital Signing of Certificate Failed. Checked USB Token is pluged in or not.", "Information", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
+            store.Close()
             Exit Sub
         End If
 
@@ -420,6 +423,7 @@ ErrPart:
                 objCert = selobj(0)
             Else
                 MessageBox.Show("Certificate not found")
+                store.Close()
                 Exit Sub
             End If
         End If
@@ -446,10 +450,12 @@ ErrPart:
 
         Next File
         MsgBox(Processed.ToString & " file(s) signed successfully." + Environment.NewLine + "Signed Certificates available at " + strSignedFormPath)
+        store.Close()
         Me.Cursor = Cursors.Default
         Exit Sub
 
 ErrPart:
+        If store IsNot Nothing Then store.Close()
         MsgBox(Err.Description, MsgBoxStyle.Information)
         Exit Sub
 
