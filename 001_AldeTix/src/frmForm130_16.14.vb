@@ -40,7 +40,7 @@ Partial Public Class frmForm130_16
                 ' Each page gets its own output name made by cutting the last four characters and
                 ' adding the page number. For example, "C:\out\cert.pdf" on page 2 gives
                 ' "C:\out\cert2.pdf". A path shorter than four characters raises an error here.
-                Fs = New FileStream(SignedCertificate.Substring(0, SignedCertificate.Length - 4) & i.ToString & ".pdf", FileMode.OpenOrCreate, FileAccess.Write)
+                Fs = New FileStream(SignedCertificate.Substring(0, SignedCertificate.Length - 4) & i.ToString & ".pdf", FileMode.Create, FileAccess.Write)
                 If strPasswordToSet <> "" Then
                     cb = PdfStamper.CreateSignature(reader, Fs, "\"c, Nothing, True)
                 Else
@@ -62,6 +62,8 @@ Partial Public Class frmForm130_16
                 If WaterMark <> "" Then
                     If My.Computer.FileSystem.FileExists(WaterMark) = False Then
                         MsgBox("The image file does not exist.", vbOKOnly + vbInformation)
+                        Fs.Close()
+                        reader.Close()
                         Return False
                     End If
                     Dim StartX As Single = 0
@@ -105,10 +107,10 @@ Partial Public Class frmForm130_16
                 ' a 595-point-wide page it spans x 395 to 595 and y 10 to 35.
                 sap.SetVisibleSignature(New Rectangle(w - 200 - x, y, w - 200 - x + Val(200), y + 25), i, Nothing)
                 sap.Layer2Text = GetCustomSignature(cert, SignatureReason, SignatureLocation)
-                ' The signature is a detached CMS using a SHA-1 digest, with no CRL, OCSP or
+                ' The signature is a detached CMS using a SHA-256 digest, with no CRL, OCSP or
                 ' timestamp. A size of 0 leaves the reserved signature space to the library's own
                 ' estimate.
-                MakeSignature.SignDetached(sap, New X509Certificate2Signature(cert, "SHA-1"), chain, Nothing, Nothing, Nothing, 0, CryptoStandard.CMS)
+                MakeSignature.SignDetached(sap, New X509Certificate2Signature(cert, "SHA-256"), chain, Nothing, Nothing, Nothing, 0, CryptoStandard.CMS)
                 cb.Close()
                 cb.Dispose()
                 ' Reopening the file just written makes the next page's signature an append-mode
@@ -120,7 +122,7 @@ Partial Public Class frmForm130_16
                 ' after that one signature.
                 If i = count Then
 
-                    Fs = New FileStream(SignedCertificate, FileMode.OpenOrCreate, FileAccess.Write)
+                    Fs = New FileStream(SignedCertificate, FileMode.Create, FileAccess.Write)
 
 
                     If strPasswordToSet <> "" Then
@@ -144,6 +146,8 @@ Partial Public Class frmForm130_16
                     If WaterMark <> "" Then
                         If My.Computer.FileSystem.FileExists(WaterMark) = False Then
                             MsgBox("The image file does not exist.", vbOKOnly + vbInformation)
+                            Fs.Close()
+                            reader.Close()
                             Return False
                         End If
                         Dim StartX As Single = 0
@@ -177,7 +181,7 @@ Partial Public Class frmForm130_16
                     Dim y As Single = 10
                     sap.SetVisibleSignature(New Rectangle(w - 200 - x, y, w - 200 - x + 200, y + 25), i, Nothing)
                     sap.Layer2Text = GetCustomSignature(cert, SignatureReason, SignatureLocation)
-                    MakeSignature.SignDetached(sap, New X509Certificate2Signature(cert, "SHA-1"), chain, Nothing, Nothing, Nothing, 0, CryptoStandard.CMS)
+                    MakeSignature.SignDetached(sap, New X509Certificate2Signature(cert, "SHA-256"), chain, Nothing, Nothing, Nothing, 0, CryptoStandard.CMS)
                     cb.Close()
                     Exit For
                 End If
@@ -232,6 +236,10 @@ Partial Public Class frmForm130_16
         cb.Dispose()
 
 Finish:
+        On Error Resume Next
+        Fs.Close()
+        reader.Close()
+        readerR.Close()
         Exit Function
 ErrHand:
         CreateSignatureAllPages = False
