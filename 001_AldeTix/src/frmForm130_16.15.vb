@@ -117,15 +117,6 @@ Partial Public Class frmForm130_16
         End If
 
 
-        tstr = "Delete From TDS_TRACES_Certificate_Info_16 Where AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & Microsoft.VisualBasic.Left(txtAY.Text, 4) & "' And FormType='" & FormType & "'"
-        RunSql(tstr)
-
-        rsTrafficDetails = New DataTable
-        tstr = "Select * From TDS_TRACES_Certificate_Info_16 Where AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & Microsoft.VisualBasic.Left(txtAY.Text, 4) & "' And FormType='" & FormType & "'"
-        rsTrafficDetails = GetTable(tstr)
-
-        Dim tInfoStr As String = tstr
-
         Dim Q2 As Long
 
         Q2 = 0
@@ -138,6 +129,23 @@ Partial Public Class frmForm130_16
 
         Dim rsAnnualSummary As DataTable = GetTable(tnStr)
         Dim rAnnualSummary As DataRow
+
+        For Q2 = 0 To rsAnnualSummary.Rows.Count - 1
+            rAnnualSummary = rsAnnualSummary.Rows(Q2)
+            If (IsDate(rAnnualSummary("PeriodFrom").ToString.Trim) = False And IsDate(mskPeriodFrom.Text) = False) Or (IsDate(rAnnualSummary("PeriodTo").ToString.Trim) = False And IsDate(mskPeriodTo.Text) = False) Then
+                MsgBox("Valid Period From / Period To required. Certificate can not be generated")
+                Exit Sub
+            End If
+        Next Q2
+
+        tstr = "Delete From TDS_TRACES_Certificate_Info_16 Where AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & Microsoft.VisualBasic.Left(txtAY.Text, 4) & "' And FormType='" & FormType & "'"
+        RunSql(tstr)
+
+        rsTrafficDetails = New DataTable
+        tstr = "Select * From TDS_TRACES_Certificate_Info_16 Where AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & Microsoft.VisualBasic.Left(txtAY.Text, 4) & "' And FormType='" & FormType & "'"
+        rsTrafficDetails = GetTable(tstr)
+
+        Dim tInfoStr As String = tstr
 
         Dim tDeducteePAN As String = ""
         Dim tDeducteeName As String = ""
