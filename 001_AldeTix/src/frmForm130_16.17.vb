@@ -17,11 +17,10 @@ Partial Public Class frmForm130_16
         Dim strQuarter As String = ""
         Dim dtTemp As New DataTable
         Dim strChallantable As String
-        strSql = "Delete From TDS_TRACES_AnnexureII_TDS_Details_16 Where AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & Microsoft.VisualBasic.Left(txtAY.Text, 4) & "' And FormType='16New-24Q' And CertificateNo='" & Replace(strCertNo, "'", "''") & "'"
-        Call RunSql(strSql)
 
         Dim strSelectSql As String = "Select * From TDS_TRACES_AnnexureII_TDS_Details_16 Where AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & Microsoft.VisualBasic.Left(txtAY.Text, 4) & "' And FormType='16New-24Q' And CertificateNo='" & Replace(strCertNo, "'", "''") & "'"
         dtTemp = GetTable(strSelectSql)
+        dtTemp.Clear()
 
 
         If cboQ1.Text = "Revised" Then
@@ -432,10 +431,14 @@ Partial Public Class frmForm130_16
                 End If
             End If
         End If
+        strSql = "Delete From TDS_TRACES_AnnexureII_TDS_Details_16 Where AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & Microsoft.VisualBasic.Left(txtAY.Text, 4) & "' And FormType='16New-24Q' And CertificateNo='" & Replace(strCertNo, "'", "''") & "'"
+        Call RunSql(strSql)
         Call UpdateDataSet(strSelectSql, dtTemp)
 ExitHere:
         Exit Sub
 ErrorHandler:
+        If Not Chal Is Nothing AndAlso Not Chal.IsClosed Then Chal.Close()
+        If Not mychal Is Nothing AndAlso Not mychal.IsClosed Then mychal.Close()
         MsgBox("Error at frmForm130_16 : ImportAnnexureII " & vbCrLf & Err.Description, MsgBoxStyle.Information)
         Resume ExitHere
     End Sub
