@@ -30,16 +30,15 @@ Partial Public Class frmForm130_16
 
 
         ' Existing annexure rows for this assessee, assessment year, form type and certificate are
-        ' removed first. Running the import again therefore replaces the rows instead of adding
-        ' duplicates. The select below uses exactly the same filter.
-        strSQL = "Delete From TDS_TRACES_AnnexureII_TDS_Details_16 Where AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & strSQLAY & "' And FormType='16New-Corporate' And CertificateNo='" & strSQLCertNo & "'"
-        RunSql(strSQL)
+        ' removed just before the save at the end. Running the import again therefore replaces the
+        ' rows instead of adding duplicates. The select below uses exactly the same filter.
 
-        ' This selects the rows that were just deleted, so it returns no rows. It still yields the
+        ' The rows this select returns are cleared from the table at once, so it yields only the
         ' column layout that NewRow needs, and it is the select text that the save at the end
         ' pairs with this table.
         strSQL = "Select * From TDS_TRACES_AnnexureII_TDS_Details_16 Where AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & strSQLAY & "' And FormType='16New-Corporate' And CertificateNo='" & strSQLCertNo & "'"
         dtChallan = GetTable(strSQL)
+        dtChallan.Clear()
         ' This keeps the select text for the final save, because strSQL is reused for every
         ' quarter's query below. If this line is moved after the quarter queries, the save gets a
         ' query against the wrong table.
@@ -549,9 +548,12 @@ Partial Public Class frmForm130_16
             End If
         End If
 
-        ' This is the only step that stores anything. The rows added since GetTable are written
-        ' using the select text saved earlier. When the salary table for the year does not exist,
-        ' no rows were added, so the certificate is left with no annexure rows after the delete.
+        ' Only these steps store anything. The existing rows are deleted, then the rows added
+        ' since GetTable are written using the select text saved earlier. When the salary table
+        ' for the year does not exist, no rows were added, so the certificate is left with no
+        ' annexure rows after the delete.
+        strSQL = "Delete From TDS_TRACES_AnnexureII_TDS_Details_16 Where AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & strSQLAY & "' And FormType='16New-Corporate' And CertificateNo='" & strSQLCertNo & "'"
+        RunSql(strSQL)
         UpdateDataSet(strSQLChallan, dtChallan)
 
         Exit Sub
