@@ -33,17 +33,17 @@ Partial Public Class frmForm130_16
         ' Only the first four characters of txtAY are used, so "2024-25" is stored and matched as
         ' "2024". The row's AY column is filled the same way, so the next delete finds it.
         Dim strAYSql As String = ToSqlText(Microsoft.VisualBasic.Left(txtAY.Text, 4))
-        ' The delete runs before the select, so the table read next starts empty and holds only
-        ' this run's rows. Without it the old rows would be kept and each challan would be saved
-        ' again alongside them by UpdateDataSet.
-        strSql = "Delete From TDS_TRACES_AnnexureI_BIN_Details_16 Where AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & strAYSql & "' And FormType='16New-24Q' And CertificateNo='" & strCertNoSql & "'"
-        Connect.RunSql(strSql)
+        ' The delete runs only after all four quarters have been read, just before UpdateDataSet,
+        ' so an error while reading leaves the old rows in place. Without it the old rows would be
+        ' kept and each challan would be saved again alongside them by UpdateDataSet.
+        Dim strDeleteSql As String = "Delete From TDS_TRACES_AnnexureI_BIN_Details_16 Where AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & strAYSql & "' And FormType='16New-24Q' And CertificateNo='" & strCertNoSql & "'"
 
-        ' This uses the same filter as the delete, so it normally returns no rows. It is read to
-        ' give tbl the table's columns for NewRow, and the same text is passed to UpdateDataSet at
-        ' the end.
+        ' This uses the same filter as the delete, so it may return rows from an earlier import.
+        ' It is read to give tbl the table's columns for NewRow; its rows are cleared from tbl so
+        ' it holds only this run's rows, and the same text is passed to UpdateDataSet at the end.
         Dim strSelectSql As String = "Select * From TDS_TRACES_AnnexureI_BIN_Details_16 Where AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & strAYSql & "' And FormType='16New-24Q' And CertificateNo='" & strCertNoSql & "'"
         tbl = Connect.GetTable(strSelectSql)
+        tbl.Clear()
         'Get Challan Details of Q1
 
         If cboQ1.Text = "Revised" Then
@@ -518,6 +518,7 @@ Partial Public Class frmForm130_16
         ' All four quarters' rows are written in this one call. If no quarter gave a row, the
         ' certificate is left with none. A challan that appears in two quarters' returns gives two
         ' rows, one per quarter.
+        Connect.RunSql(strDeleteSql)
         Connect.UpdateDataSet(strSelectSql, tbl)
 Last:
         Exit Sub
