@@ -77,7 +77,7 @@ Partial Class frmForm130_16
         Me.txtTotalTaxDeposited4.Name = "txtTotalTaxDeposited4"
         Me.txtTotalTaxDeposited4.Size = New System.Drawing.Size(159, 24)
         Me.txtTotalTaxDeposited4.TabIndex = 29
-        Me.txtTotalTaxDeposited4.Text = "Receipt Numbers of original quarterly statements" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & " of TDS under section 397(3)(b)" & Global.Microsoft.VisualBasic.ChrW(9)
+        Me.txtTotalTaxDeposited4.Text = ""
         Me.txtTotalTaxDeposited4.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'txtAmtPaid4
