@@ -109,9 +109,8 @@ Err_Handler:
                 Call RunSqlResumeNext(strQuery)
                 strQuery = "Alter Table [" & TableName & "] Add [PeriodTo] [nvarchar](50) NULL"
                 Call RunSqlResumeNext(strQuery)
-                ' CertificateNumber and CertificateStatus appear only in these ALTERs, not in the
-                ' CREATE TABLE below. A table created on this call lacks them until the next call
-                ' finds it and adds them.
+                ' CertificateNumber and CertificateStatus are added here for tables created before
+                ' the CREATE TABLE below included them.
                 strQuery = "Alter Table [" & TableName & "] Add [CertificateNumber] [nvarchar](50) NULL"
                 Call RunSqlResumeNext(strQuery)
                 strQuery = "Alter Table [" & TableName & "] Add [CertificateStatus] [nvarchar](50) NULL"
@@ -121,7 +120,7 @@ Err_Handler:
             rsTdsTraces.Close()
             ' Tax amounts are stored as float here and Double on MySQL, so they are not exact
             ' decimals.
-            strQuery = "CREATE TABLE [dbo].[" & TableName & "](" & "[AssesseeNo] [bigint] NULL," & "[AY] [nvarchar](10) NULL," & "[FormType] [nvarchar](50) NULL," & "[PeriodFrom] [nvarchar](50) NULL," & "[PeriodTo] [nvarchar](50) NULL," & "[CertificateNo] [nvarchar](50) NULL," & "[DeducteeName] [nvarchar](max) NULL," & "[DeducteePAN] [nvarchar](50) NULL," & "[Address1] [nvarchar](max) NULL," & "[Address2] [nvarchar](max) NULL," & "[Address3] [nvarchar](max) NULL," & "[Address4] [nvarchar](max) NULL," & "[Address5] [nvarchar](max) NULL," & "[TotalTDSDeposited] [float] NULL," & "[AmtToWord] [nvarchar](max) NULL," & "[TotalTDSDeducted] [float] NULL) ON [PRIMARY]"
+            strQuery = "CREATE TABLE [dbo].[" & TableName & "](" & "[AssesseeNo] [bigint] NULL," & "[AY] [nvarchar](10) NULL," & "[FormType] [nvarchar](50) NULL," & "[PeriodFrom] [nvarchar](50) NULL," & "[PeriodTo] [nvarchar](50) NULL," & "[CertificateNo] [nvarchar](50) NULL," & "[DeducteeName] [nvarchar](max) NULL," & "[DeducteePAN] [nvarchar](50) NULL," & "[Address1] [nvarchar](max) NULL," & "[Address2] [nvarchar](max) NULL," & "[Address3] [nvarchar](max) NULL," & "[Address4] [nvarchar](max) NULL," & "[Address5] [nvarchar](max) NULL," & "[TotalTDSDeposited] [float] NULL," & "[AmtToWord] [nvarchar](max) NULL," & "[TotalTDSDeducted] [float] NULL," & "[CertificateNumber] [nvarchar](50) NULL," & "[CertificateStatus] [nvarchar](50) NULL) ON [PRIMARY]"
             Call RunSql(strQuery)
         Else
             Dim strSQL As String
@@ -130,9 +129,9 @@ Err_Handler:
             strSQL = "SELECT Table_name from information_schema.tables  Where table_schema = '" & strMySQLDBname & "' AND  TABLE_NAME ='" & TableName & "' "
             ' A blank result is treated as the table being absent.
             If Getsqlvalue(strSQL, Nothing).ToString = "" Then
-                ' Like the SQL Server path, this omits CertificateNumber and CertificateStatus.
-                ' They are added on a later call through the ALTER branch.
-                strQuery = "CREATE TABLE IF NOT EXISTS " & TableName & "(AssesseeNo bigint NULL,AY nvarchar(10) NULL,FormType nvarchar(50) NULL," & "PeriodFrom nvarchar(50) NULL,PeriodTo nvarchar(50) NULL,CertificateNo nvarchar(50) NULL,DeducteeName nvarchar(350) NULL,DeducteePAN nvarchar(50) NULL,Address1 nvarchar(350) NULL,Address2 nvarchar(350) NULL," & "Address3 nvarchar(350) NULL,Address4 nvarchar(350) NULL,Address5 nvarchar(350) NULL,TotalTDSDeposited Double NULL,AmtToWord nvarchar(350) NULL,TotalTDSDeducted Double NULL)"
+                ' Like the SQL Server path, this includes CertificateNumber and CertificateStatus.
+                ' Older tables get them through the ALTER branch.
+                strQuery = "CREATE TABLE IF NOT EXISTS " & TableName & "(AssesseeNo bigint NULL,AY nvarchar(10) NULL,FormType nvarchar(50) NULL," & "PeriodFrom nvarchar(50) NULL,PeriodTo nvarchar(50) NULL,CertificateNo nvarchar(50) NULL,DeducteeName nvarchar(350) NULL,DeducteePAN nvarchar(50) NULL,Address1 nvarchar(350) NULL,Address2 nvarchar(350) NULL," & "Address3 nvarchar(350) NULL,Address4 nvarchar(350) NULL,Address5 nvarchar(350) NULL,TotalTDSDeposited Double NULL,AmtToWord nvarchar(350) NULL,TotalTDSDeducted Double NULL,CertificateNumber nvarchar(50) NULL,CertificateStatus nvarchar(50) NULL)"
 
                 Call RunSql(strQuery)
             Else
