@@ -19,8 +19,8 @@ Partial Public Class frmForm130_16
         Dim strReturnType As String = ""
 
         Dim ds As New DataTable
-        Dim sdr As SqlClient.SqlDataReader
-        Dim mySqlReader As MySql.Data.MySqlClient.MySqlDataReader
+        Dim sdr As SqlClient.SqlDataReader = Nothing
+        Dim mySqlReader As MySql.Data.MySqlClient.MySqlDataReader = Nothing
         Dim dr As DataRow
 
         Dim sSql As String = ""
@@ -199,7 +199,7 @@ Partial Public Class frmForm130_16
                     End If
                 Loop
                 ' The reader is closed before the next quarter's query runs. An error before this
-                ' point jumps to PROC_ERR with the reader still open.
+                ' point jumps to PROC_ERR, which closes the reader.
                 sdr.Close()
             Else
                 ' This MySQL reader follows the same skip rule and field mapping as the SQL Server
@@ -616,6 +616,8 @@ PROC_EXIT:
 PROC_ERR:
         ' The error is shown to the user and not passed on. The caller cannot tell that the
         ' annexure was left partly or wholly empty.
+        If Not sdr Is Nothing AndAlso Not sdr.IsClosed Then sdr.Close()
+        If Not mySqlReader Is Nothing AndAlso Not mySqlReader.IsClosed Then mySqlReader.Close()
         MsgBox("Error at frmForm130_16 : ImportAnnexureIComputation " & vbNewLine & Err.Description, vbInformation)
         Resume PROC_EXIT
     End Sub
