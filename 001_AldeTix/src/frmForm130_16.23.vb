@@ -15,6 +15,7 @@ Partial Public Class frmForm130_16
     Private Sub GetCertificateNo()
         Dim sCertificateNo As String
         Dim strSql As String
+        Dim dtrSqlCertNo As SqlClient.SqlDataReader = Nothing
         On Error GoTo err_Renamed
 
         If blnIsMySql = False Then
@@ -24,6 +25,7 @@ Partial Public Class frmForm130_16
             strSql = "Select Max(Convert(bigint,Replace(CertificateNo,'M-" & Replace(Microsoft.VisualBasic.Left(txtTAN.Text, 3), "'", "''") & "-" & Replace(frmAssesseeIndex.cboFY.Text, "'", "''") & "-' ,''))) as CNO From TDS_TRACES_Certificate_Info_16  Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & Replace(Microsoft.VisualBasic.Left(txtAY.Text, 4), "'", "''") & "' And FormType='16New-Manual'"
             Dim dtrCertNo As SqlClient.SqlDataReader
             dtrCertNo = GetReader(strSql)
+            dtrSqlCertNo = dtrCertNo
             If dtrCertNo.Read Then
                 sCertificateNo = Val(IIf(IsDBNull(dtrCertNo.Item("CNO")) = True, "", dtrCertNo.Item("CNO"))).ToString
                 If sCertificateNo = "" Then
@@ -34,15 +36,15 @@ Partial Public Class frmForm130_16
             Else
                 txtCertificateNo.Text = "M-" & Microsoft.VisualBasic.Left(txtTAN.Text, 3) & "-" & frmAssesseeIndex.cboFY.Text & "-1"
             End If
-            ' The reader is closed here only on the normal path. A failure jumps straight to
-            ' err_Renamed.
+            ' The reader is closed here on the normal path. A failure jumps to err_Renamed,
+            ' which closes it there.
             If Not (dtrCertNo Is Nothing) Then
                 dtrCertNo.Close()
             End If
         Else
-            ' This MySQL branch strips the same prefix as the SQL Server branch but takes MAX of
-            ' the remaining text without a bigint conversion.
-            strSql = "Select Max(Replace(CertificateNo,'M-" & Replace(Microsoft.VisualBasic.Left(txtTAN.Text, 3), "'", "''") & "-" & Replace(frmAssesseeIndex.cboFY.Text, "'", "''") & "-' ,'')) as CNO From TDS_TRACES_Certificate_Info_16  Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & Replace(Microsoft.VisualBasic.Left(txtAY.Text, 4), "'", "''") & "' And FormType='16New-Manual'"
+            ' This MySQL branch strips the same prefix as the SQL Server branch and takes MAX of
+            ' the remaining text cast to an unsigned number.
+            strSql = "Select Max(Cast(Replace(CertificateNo,'M-" & Replace(Microsoft.VisualBasic.Left(txtTAN.Text, 3), "'", "''") & "-" & Replace(frmAssesseeIndex.cboFY.Text, "'", "''") & "-' ,'') As Unsigned)) as CNO From TDS_TRACES_Certificate_Info_16  Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & Replace(Microsoft.VisualBasic.Left(txtAY.Text, 4), "'", "''") & "' And FormType='16New-Manual'"
             Dim dtrCertNo As MySql.Data.MySqlClient.MySqlDataReader
             dtrCertNo = GetReaderMysql(strSql)
             If dtrCertNo.Read Then
@@ -64,9 +66,12 @@ Partial Public Class frmForm130_16
 Exit_err:
         Exit Sub
 err_Renamed:
-        ' Any failure only shows a message. txtCertificateNo keeps whatever it held before the
-        ' call.
+        ' Any failure shows a message and closes an open SQL Server reader. txtCertificateNo
+        ' keeps whatever it held before the call.
         MsgBox("Error at frmForm130_16 : GetCertificateNo " & vbCrLf & Err.Description, MsgBoxStyle.Information)
+        If Not (dtrSqlCertNo Is Nothing) AndAlso Not dtrSqlCertNo.IsClosed Then
+            dtrSqlCertNo.Close()
+        End If
         Resume Exit_err
 
     End Sub
@@ -158,7 +163,7 @@ err_Renamed:
         blnMarginChange = True
     End Sub
     Private Sub txtTop_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTop.Enter
-        txtTDSPrevEmployer.SelectAll()
+        txtTop.SelectAll()
     End Sub
     Private Sub txtTop_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTop.TextChanged
         blnMarginChange = True
@@ -478,7 +483,7 @@ err_Renamed:
         txtRelief.SelectAll()
     End Sub
     Private Sub txtSonOrDaughterOf_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSonOrDaughterOf.Enter
-        txtSalaryC.SelectAll()
+        txtSonOrDaughterOf.SelectAll()
     End Sub
     Private Sub txtTAN_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTAN.Enter
         txtTAN.SelectAll()
