@@ -421,6 +421,8 @@ ExitHandler:
 ' The message names the form and handler, followed by the error description, and the handler then
 ' leaves through ExitHandler.
 ErrorHandler:
+        If rsOnline IsNot Nothing AndAlso Not rsOnline.IsClosed Then rsOnline.Close()
+        If rsOnlineMySql IsNot Nothing AndAlso Not rsOnlineMySql.IsClosed Then rsOnlineMySql.Close()
         MsgBox("Error at frmForm130_16 : cboCertificateList_SelectedIndexChanged " + vbCrLf + Err.Description, MsgBoxStyle.Information)
         Resume ExitHandler
     End Sub
