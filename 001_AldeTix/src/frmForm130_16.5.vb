@@ -57,7 +57,7 @@ Partial Public Class frmForm130_16
                     txtEmployerAddress.Text = txtEmployerAddress.Text & ", " & frmAssesseeIndex.txtArea.Text
                 End If
             End If
-            If frmAssesseeIndex.mskPIN.Text <> "" Or frmAssesseeIndex.mskPIN.Text <> "______" Then
+            If frmAssesseeIndex.mskPIN.Text <> "" And frmAssesseeIndex.mskPIN.Text <> "______" Then
                 If txtEmployerAddress.Text = "" Then
                     ' City and district are joined by "," with no space, unlike the street parts.
                     ' So "CityX" and "DistY" with PIN 123456 append "CityX,DistY, Pin-123456".
