@@ -414,9 +414,9 @@ Partial Public Class frmForm130_16
         rstNOD = GetTable(strSQL)
         Dim rowNOD As DataRow
         For i = 0 To sprSection10_Sheet1.NonEmptyRowCount - 1
-            ' A row is skipped when its column 1 value reads as 0 under Val, which includes empty
+            ' A row is skipped when its column 3 amount reads as 0 under Val, which includes empty
             ' or non-numeric entries. The cell text, not the number, is stored as SectionID.
-            If Val(sprSection10_Sheet1.Cells(i, 1).Value) = 0 Then Continue For
+            If Val(sprSection10_Sheet1.Cells(i, 3).Value) = 0 Then Continue For
             rowNOD = rstNOD.NewRow
             rowNOD("AssesseeNo") = Val(lblAssesseeNo.Text)
             rowNOD("AY") = Microsoft.VisualBasic.Left(txtAY.Text, 4)
