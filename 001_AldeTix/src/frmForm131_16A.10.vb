@@ -350,7 +350,7 @@ lError: MsgBox("frmForm131_16A - LoadRegister :" & vbCrLf & Err.Description)
             strCertificateNo = sprRegister_Sheet1.Cells(intRow, 4).Text
             strCertificateStatus = sprRegister_Sheet1.Cells(intRow, 5).Text
             'Form16A
-            SQLQuery = "Update [TDS_Form16A] Set CertificateNumber = '" & SqlText(strCertificateNo) & "', CertificateStatus = '" & SqlText(strCertificateStatus) & "' Where AssesseeNo =" & SqlNumber(lblAssesseeNo.Text) & " And AY ='" & SqlText(txtAY.Text) & "' And Quarter = 'Quarter-" & SqlText(Strings.Right((cboQuarter.Text), 1)) & "'"
+            SQLQuery = "Update TDS_Form16A Set CertificateNumber = '" & SqlText(strCertificateNo) & "', CertificateStatus = '" & SqlText(strCertificateStatus) & "' Where AssesseeNo =" & SqlNumber(lblAssesseeNo.Text) & " And AY ='" & SqlText(txtAY.Text) & "' And Quarter = 'Quarter-" & SqlText(Strings.Right((cboQuarter.Text), 1)) & "'"
             If rad26Q.Checked = True Then
                 SQLQuery = SQLQuery & " And CertificateGeneratedFrom = '26Q'"
             ElseIf rad27Q.Checked = True Then
