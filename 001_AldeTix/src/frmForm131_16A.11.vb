@@ -262,8 +262,9 @@ L1:
     Private Sub btnBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowse.Click
         On Error Resume Next
         Dim ObjBrowseFolder As New FolderBrowserDialog
-        ObjBrowseFolder.ShowDialog()
-        txtPath.Text = ObjBrowseFolder.SelectedPath
+        If ObjBrowseFolder.ShowDialog() = DialogResult.OK Then
+            txtPath.Text = ObjBrowseFolder.SelectedPath
+        End If
     End Sub
     Private Sub btnBulkExport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBulkExport.Click
         On Error GoTo L1
@@ -289,7 +290,7 @@ L1:
 
         ' The path is checked once, before the loop, and the cursor is restored through L0.
         If Directory.Exists(txtPath.Text) = False Then
-            MsgBox("Path does not exists. Please give correct Path", MsgBoxStyle.Information + MsgBoxStyle.Critical, MsgBoxStyle.OkOnly)
+            MsgBox("Path does not exists. Please give correct Path", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly)
             GoTo L0
         End If
         ' This forces the single-certificate filter in Populate16A, so each pass reports only the
@@ -300,7 +301,7 @@ L1:
         intStartCounter = 0
         ' Without this option the export starts at the first certificate in the list; with it, at
         ' the one currently selected.
-        If chkStartCertificate.Checked = True Then
+        If chkStartCertificate.Checked = True And cboCertificateList.SelectedIndex >= 0 Then
             intStartCounter = cboCertificateList.SelectedIndex
         End If
 
@@ -364,6 +365,10 @@ L0:
         Me.Cursor = Cursors.Default
         Exit Sub
 L1:
+        If Report.ReportToView IsNot Nothing Then
+            Report.ReportToView.Dispose()
+            Report.ReportToView = Nothing
+        End If
         MsgBox("Error at frmForm131_16A : btnBulkExport " & vbCrLf & Err.Description, MsgBoxStyle.Information)
         Resume L0
     End Sub
@@ -404,6 +409,7 @@ L1:
         Dim ActiveCerts As Boolean = True
 
         Dim oCollection As X509Certificate2Collection = store.Certificates.Find(X509FindType.FindByIssuerName, "", True)
+        store.Close()
         If oCollection.Count = 0 Then
             MessageBox.Show("You don't have any valid digital certificate installed. Digital Signing of Certificate Failed. Checked USB Token is pluged in or not.", "Information", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
             Exit Sub
