@@ -67,7 +67,7 @@ Partial Public Class frmForm131_16A
                 ' Numbered working file: the last four characters of SignedCertificate are cut off
                 ' and the page number plus ".pdf" is added, so "out.pdf" on page 3 becomes
                 ' "out3.pdf". This needs a name of at least four characters.
-                fsa = New FileStream(SignedCertificate.Substring(0, SignedCertificate.Length - 4) & intPage.ToString() & ".pdf", FileMode.OpenOrCreate, FileAccess.Write)
+                fsa = New FileStream(SignedCertificate.Substring(0, SignedCertificate.Length - 4) & intPage.ToString() & ".pdf", FileMode.Create, FileAccess.Write)
 
                 If strPasswordToSet <> "" Then
                     ' The last argument True means append mode: each signature is added as an
@@ -97,7 +97,7 @@ Partial Public Class frmForm131_16A
                     If My.Computer.FileSystem.FileExists(WaterMark) = False Then
                         MsgBox("The image file does not exist.", MsgBoxStyle.Information)
                         CreateSignatureAllPages = False
-                        Exit Function
+                        GoTo ExitHere
                     End If
 
                     WidthReduce = 0
@@ -155,8 +155,8 @@ Partial Public Class frmForm131_16A
                 ' location text.
                 appearance.Layer2Text = GetCustomSignature(cert, SignatureReason, SignatureLocation)
 
-                ' The certificate must carry an accessible private key, and the digest is SHA-1.
-                pk = New X509Certificate2Signature(cert, "SHA-1")
+                ' The certificate must carry an accessible private key, and the digest is SHA-256.
+                pk = New X509Certificate2Signature(cert, "SHA-256")
 
                 ' No CRL, OCSP or timestamp is added. An estimated size of 0 lets iText reserve
                 ' its default space for the CMS signature.
@@ -169,6 +169,7 @@ Partial Public Class frmForm131_16A
 
                 ' Reopen the file just written so the next page's signature is appended to it. The
                 ' final numbered file then holds every page's signature.
+                reader.Close()
                 reader = New PdfReader(SignedCertificate.Substring(0, SignedCertificate.Length - 4) & intPage.ToString() & ".pdf")
 
             Else
@@ -179,7 +180,7 @@ Partial Public Class frmForm131_16A
 
                     Case iPages
                         'Signing the last page of the form
-                        fsa = New FileStream(SignedCertificate, FileMode.OpenOrCreate, FileAccess.Write)
+                        fsa = New FileStream(SignedCertificate, FileMode.Create, FileAccess.Write)
 
                         If strPasswordToSet <> "" Then
                             ' False writes the whole document again instead of appending an
@@ -205,7 +206,7 @@ Partial Public Class frmForm131_16A
                             If My.Computer.FileSystem.FileExists(WaterMark) = False Then
                                 MsgBox("The image file does not exist.", MsgBoxStyle.Information)
                                 CreateSignatureAllPages = False
-                                Exit Function
+                                GoTo ExitHere
                             End If
                             WidthReduce = 0
                             TopMargin = 0
@@ -254,7 +255,7 @@ Partial Public Class frmForm131_16A
 
                         appearance.Layer2Text = GetCustomSignature(cert, SignatureReason, SignatureLocation)
 
-                        pk = New X509Certificate2Signature(cert, "SHA-1")
+                        pk = New X509Certificate2Signature(cert, "SHA-256")
                         MakeSignature.SignDetached(appearance, pk, chain1, Nothing, Nothing, Nothing, 0, CryptoStandard.CMS)
 
                         stamper.Close()
@@ -329,6 +330,9 @@ Partial Public Class frmForm131_16A
         stamper.Dispose()
 
 ExitHere:
+        On Error Resume Next
+        fsa.Close()
+        reader.Close()
         Exit Function
 
 ' Any runtime error in the function lands here. It returns False and shows the error text.
