@@ -75,13 +75,13 @@ Partial Public Class frmForm131_16A
         intRadio = MsgBox("This will delete all the existing certificate generated from NonSalary TDS Computation for Quarter - " & cboQuarter.Text & vbCrLf & _
                      " of F.Y. " & frmAssesseeIndex.cboFY.Text & " And assign the Auto Certificate No. Freshly Do you want to continue ? (Yes/No)", Microsoft.VisualBasic.MsgBoxStyle.YesNo + MsgBoxStyle.Information)
         If intRadio = MsgBoxResult.Yes Then
-            strSQL = "Delete From TDS_Form16A_PaymentSummary  Where AssesseeNo =" & lblAssesseeNo.Text & " And Quarter = 'Quarter-" & SqlText(Microsoft.VisualBasic.Right(cboQuarter.Text, 1)) & "' " & _
+            strSQL = "Delete From TDS_Form16A_PaymentSummary  Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & SqlText(txtAY.Text) & "' And Quarter = 'Quarter-" & SqlText(Microsoft.VisualBasic.Right(cboQuarter.Text, 1)) & "' " & _
                       "And CertificateID IN (Select CertificateID From TDS_Form16A Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & SqlText(txtAY.Text) & "' And Quarter = 'Quarter-" & SqlText(Microsoft.VisualBasic.Right(cboQuarter.Text, 1)) & "' And CertificateGeneratedFrom = 'NonSalaryComputation' )"
             Connect.RunSql(strSQL)
-            strSQL = "Delete From TDS_Form16A_AnnexureI  Where AssesseeNo =" & lblAssesseeNo.Text & " And Quarter = 'Quarter-" & SqlText(Microsoft.VisualBasic.Right(cboQuarter.Text, 1)) & "' " & _
+            strSQL = "Delete From TDS_Form16A_AnnexureI  Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & SqlText(txtAY.Text) & "' And Quarter = 'Quarter-" & SqlText(Microsoft.VisualBasic.Right(cboQuarter.Text, 1)) & "' " & _
                         "And CertificateID IN (Select CertificateID From TDS_Form16A Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & SqlText(txtAY.Text) & "' And Quarter = 'Quarter-" & SqlText(Microsoft.VisualBasic.Right(cboQuarter.Text, 1)) & "' And CertificateGeneratedFrom = 'NonSalaryComputation' )"
             Connect.RunSql(strSQL)
-            strSQL = "Delete From TDS_Form16A_AnnexureII  Where AssesseeNo =" & lblAssesseeNo.Text & " And Quarter = 'Quarter-" & SqlText(Microsoft.VisualBasic.Right(cboQuarter.Text, 1)) & "' " & _
+            strSQL = "Delete From TDS_Form16A_AnnexureII  Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & SqlText(txtAY.Text) & "' And Quarter = 'Quarter-" & SqlText(Microsoft.VisualBasic.Right(cboQuarter.Text, 1)) & "' " & _
                         "And CertificateID IN (Select CertificateID From TDS_Form16A Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & SqlText(txtAY.Text) & "' And Quarter = 'Quarter-" & SqlText(Microsoft.VisualBasic.Right(cboQuarter.Text, 1)) & "' And CertificateGeneratedFrom = 'NonSalaryComputation' )"
             Connect.RunSql(strSQL)
             strSQL = "Delete From TDS_Form16A Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & SqlText(txtAY.Text) & "' And Quarter = 'Quarter-" & SqlText(Microsoft.VisualBasic.Right(cboQuarter.Text, 1)) & "' And CertificateGeneratedFrom = 'NonSalaryComputation'"
@@ -147,7 +147,7 @@ Partial Public Class frmForm131_16A
                     dblMaxCertificateID = dblMaxCertificateID + 1
                     If i = 1 Then dblPrevCertificate = -1
                 End If
-                If dblMaxCertificateID = dblPrevCertificate Then GoTo SkipCertificate
+                If dblMaxCertificateID = dblPrevCertificate Then GoTo NextDeducteePAN
                 dblPrevCertificate = dblMaxCertificateID
                 strPrevDeducteeName = strDeducteeName
                 strPrevDeducteePAN = strDeducteePAN
@@ -399,6 +399,7 @@ SkipCertificate:
                     MyReader1.Close()
                 End If
 
+NextDeducteePAN:
                 i = i + 1
             Next
 
@@ -418,11 +419,11 @@ SkipCertificate:
                 strDeducteeName = IIf(IsDBNull(rowDed1("DeducteeName")) = True, "", rowDed1("DeducteeName"))
                 strDeducteePAN = IIf(IsDBNull(rowDed1("PAN")) = True, "", rowDed1("PAN"))
 
-                If strPrevDeducteeName <> strDeducteeName Then
+                If strPrevDeducteeName <> strDeducteeName Or i = 1 Then
                     dblMaxCertificateID = dblMaxCertificateID + 1
                     If i = 1 Then dblPrevCertificate = -1
                 End If
-                If dblMaxCertificateID = dblPrevCertificate Then GoTo SkipCertificate1
+                If dblMaxCertificateID = dblPrevCertificate Then GoTo NextDeducteeName
                 dblPrevCertificate = dblMaxCertificateID
                 strPrevDeducteeName = strDeducteeName
                 strPrevDeducteePAN = strDeducteePAN
@@ -459,7 +460,7 @@ SkipCertificate:
 
 
                 If Not blnIsMySql Then
-                    strSQL = "Select Sum(TotalTDS)as TotalTaxDeducted, sum(TotalTDS) As TotalTaxDeposited From " & strCertificateTable & "  Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter ='" & SqlText(cboQuarter.Text) & "' And ReturnType = '" + IIf(blnRevised = True, "Revised", "Original") + "' And isnull(UpdationMode,'') <> 'Delete' And DeducteeName = '" & SqlText(strDeducteeName) & "'"
+                    strSQL = "Select Sum(TotalTDS)as TotalTaxDeducted, sum(TotalTDS) As TotalTaxDeposited From " & strCertificateTable & "  Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter ='" & SqlText(cboQuarter.Text) & "' And ReturnType = '" + IIf(blnRevised = True, "Revised", "Original") + "' And isnull(UpdationMode,'') <> 'Delete' And DeducteeName = '" & SqlText(strDeducteeName) & "' And PAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID')"
                     rs1 = Connect.GetReader(strSQL)
                     If rs1.Read() Then
                         rowCertificate("TotalTaxDeducted") = Val(IIf(IsDBNull(rs1("TotalTaxDeducted")) = True, 0, rs1("TotalTaxDeducted")))
@@ -468,7 +469,7 @@ SkipCertificate:
                     End If
                     rs1.Close()
                 Else
-                    strSQL = "Select Sum(TotalTDS)as TotalTaxDeducted, sum(TotalTDS) As TotalTaxDeposited From " & strCertificateTable & "  Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter ='" & SqlText(cboQuarter.Text) & "' And ReturnType = '" + IIf(blnRevised = True, "Revised", "Original") + "' And ifnull(UpdationMode,'') <> 'Delete' And DeducteeName = '" & SqlText(strDeducteeName) & "'"
+                    strSQL = "Select Sum(TotalTDS)as TotalTaxDeducted, sum(TotalTDS) As TotalTaxDeposited From " & strCertificateTable & "  Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter ='" & SqlText(cboQuarter.Text) & "' And ReturnType = '" + IIf(blnRevised = True, "Revised", "Original") + "' And ifnull(UpdationMode,'') <> 'Delete' And DeducteeName = '" & SqlText(strDeducteeName) & "' And PAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID')"
                     MyReader1 = Connect.GetReaderMysql(strSQL)
                     If MyReader1.Read() Then
                         rowCertificate("TotalTaxDeducted") = Val(IIf(IsDBNull(MyReader1("TotalTaxDeducted")) = True, 0, MyReader1("TotalTaxDeducted")))
@@ -485,7 +486,7 @@ SkipCertificate:
 SkipCertificate1:
                 If Not blnIsMySql Then
                     strSQL = "Select A.AmountPaid, A.ReturnSecCode as SectionCode, A.PaymentDate From " & strCertificateTable & " A Left Join  (Select AssesseeNo, ReturnType, ChallanID From " & strChallanTable & " Where AssesseeNo =" + lblAssesseeNo.Text + " And ReturnType = '" + IIf(blnRevised = True, "Revised", "Original") + "'  ) B on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID" + _
-                             " Where A.AssesseeNo =" + lblAssesseeNo.Text + " And A.ReturnType = '" + IIf(blnRevised = True, "Revised", "Original") + "' And A.Quarter='" & SqlText(cboQuarter.Text) & "' And DeducteeName = '" & SqlText(strDeducteeName) & "' And isnull(A.UpdationMode,'') Not IN ('Delete') "
+                             " Where A.AssesseeNo =" + lblAssesseeNo.Text + " And A.ReturnType = '" + IIf(blnRevised = True, "Revised", "Original") + "' And A.Quarter='" & SqlText(cboQuarter.Text) & "' And DeducteeName = '" & SqlText(strDeducteeName) & "' And A.PAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID') And isnull(A.UpdationMode,'') Not IN ('Delete') "
                     rs1 = Connect.GetReader(strSQL)
 
                     While rs1.Read()
@@ -513,7 +514,7 @@ SkipCertificate1:
 
                 Else
                     strSQL = "Select A.AmountPaid, A.ReturnSecCode as SectionCode, A.PaymentDate From " & strCertificateTable & " A Left Join  (Select AssesseeNo, ReturnType, ChallanID From " & strChallanTable & " Where AssesseeNo =" + lblAssesseeNo.Text + " And ReturnType = '" + IIf(blnRevised = True, "Revised", "Original") + "'  ) B on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID" + _
-                             " Where A.AssesseeNo =" + lblAssesseeNo.Text + " And A.ReturnType = '" + IIf(blnRevised = True, "Revised", "Original") + "' And A.Quarter='" & SqlText(cboQuarter.Text) & "' And DeducteeName = '" & SqlText(strDeducteeName) & "' And ifnull(A.UpdationMode,'') Not IN ('Delete') "
+                             " Where A.AssesseeNo =" + lblAssesseeNo.Text + " And A.ReturnType = '" + IIf(blnRevised = True, "Revised", "Original") + "' And A.Quarter='" & SqlText(cboQuarter.Text) & "' And DeducteeName = '" & SqlText(strDeducteeName) & "' And A.PAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID') And ifnull(A.UpdationMode,'') Not IN ('Delete') "
                     MyReader1 = Connect.GetReaderMysql(strSQL)
 
                     While MyReader1.Read()
@@ -545,7 +546,7 @@ SkipCertificate1:
 
                 If Not blnIsMySql Then
                     strSQL = "Select A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDS) as TotalTaxDeposited  From " & strCertificateTable & " A Left Join  (Select AssesseeNo,  ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo From " & strChallanTable & " Where AssesseeNo =" + lblAssesseeNo.Text + " And ReturnType = '" + IIf(blnRevised = True, "Revised", "Original") + "'  And Upper( Left(ModeOfDeposite,1) ) = 'B' ) B on A.AssesseeNo = B.AssesseeNo And  A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID" + _
-                             " Where A.AssesseeNo =" + lblAssesseeNo.Text + " And  isnull(A.UpdationMode,'') Not IN ('Delete')  And A.ReturnType = '" + IIf(blnRevised = True, "Revised", "Original") + "'  And A.Quarter ='" & SqlText(cboQuarter.Text) & "' And RTrim(LTrim(DeducteeName)) = '" & SqlText(strDeducteeName) & "' Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo"
+                             " Where A.AssesseeNo =" + lblAssesseeNo.Text + " And  isnull(A.UpdationMode,'') Not IN ('Delete')  And A.ReturnType = '" + IIf(blnRevised = True, "Revised", "Original") + "'  And A.Quarter ='" & SqlText(cboQuarter.Text) & "' And RTrim(LTrim(DeducteeName)) = '" & SqlText(strDeducteeName) & "' And A.PAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID') Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo"
                     rs1 = Connect.GetReader(strSQL)
 
                     While rs1.Read()
@@ -571,7 +572,7 @@ SkipCertificate1:
                     rs1.Close()
                 Else
                     strSQL = "Select A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDS) as TotalTaxDeposited  From " & strCertificateTable & " A Left Join  (Select AssesseeNo,  ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo From " & strChallanTable & " Where AssesseeNo =" + lblAssesseeNo.Text + " And ReturnType = '" + IIf(blnRevised = True, "Revised", "Original") + "'  And Upper( Left(ModeOfDeposite,1) ) = 'B' ) B on A.AssesseeNo = B.AssesseeNo And  A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID" + _
-                             " Where A.AssesseeNo =" + lblAssesseeNo.Text + " And  ifnull(A.UpdationMode,'') Not IN ('Delete')  And A.ReturnType = '" + IIf(blnRevised = True, "Revised", "Original") + "'  And A.Quarter ='" & SqlText(cboQuarter.Text) & "' And RTrim(LTrim(DeducteeName)) = '" & SqlText(strDeducteeName) & "' Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo"
+                             " Where A.AssesseeNo =" + lblAssesseeNo.Text + " And  ifnull(A.UpdationMode,'') Not IN ('Delete')  And A.ReturnType = '" + IIf(blnRevised = True, "Revised", "Original") + "'  And A.Quarter ='" & SqlText(cboQuarter.Text) & "' And RTrim(LTrim(DeducteeName)) = '" & SqlText(strDeducteeName) & "' And A.PAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID') Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo"
                     MyReader1 = Connect.GetReaderMysql(strSQL)
 
                     While MyReader1.Read()
@@ -601,7 +602,7 @@ SkipCertificate1:
                              " And ( Upper( Left(ModeOfDeposite,1) ) = 'C' Or ModeOfDeposite IS NULL or Upper( ModeOfDeposite ) = ''  )) B on A.AssesseeNo = B.AssesseeNo and  A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID" + _
                              " Where A.AssesseeNo =" + lblAssesseeNo.Text + " And isnull(A.UpdationMode,'') Not IN ('Delete')  And A.ReturnType = '" + IIf(blnRevised = True, "Revised", "Original") + "' " + _
                              " And A.Quarter ='" & SqlText(cboQuarter.Text) & "' " + _
-                             " And RTrim(LTrim(DeducteeName)) = '" & SqlText(strDeducteeName) & "' Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo"
+                             " And RTrim(LTrim(DeducteeName)) = '" & SqlText(strDeducteeName) & "' And A.PAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID') Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo"
                     rs1 = Connect.GetReader(strSQL)
 
                     While rs1.Read()
@@ -627,7 +628,7 @@ SkipCertificate1:
                             " And ( Upper( Left(ModeOfDeposite,1) ) = 'C' Or ModeOfDeposite IS NULL or Upper( ModeOfDeposite ) = ''  )) B on A.AssesseeNo = B.AssesseeNo and  A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID" + _
                             " Where A.AssesseeNo =" + lblAssesseeNo.Text + " And ifnull(A.UpdationMode,'') Not IN ('Delete')  And A.ReturnType = '" + IIf(blnRevised = True, "Revised", "Original") + "' " + _
                             " And A.Quarter ='" & SqlText(cboQuarter.Text) & "' " + _
-                            " And RTrim(LTrim(DeducteeName)) = '" & SqlText(strDeducteeName) & "' Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo"
+                            " And RTrim(LTrim(DeducteeName)) = '" & SqlText(strDeducteeName) & "' And A.PAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID') Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo"
                     MyReader1 = Connect.GetReaderMysql(strSQL)
 
                     While MyReader1.Read()
@@ -649,6 +650,7 @@ SkipCertificate1:
                     MyReader1.Close()
                 End If
 
+NextDeducteeName:
                 i = i + 1
             Next
             Connect.UpdateDataSet(ssql1, dtCertificate)
