@@ -75,11 +75,11 @@ Partial Public Class frmForm131_16A
             strAYText = EscapeSqlText(txtAY.Text)
             strQuarterText = EscapeSqlText(cboQuarter.Text)
             strQuarterNo = EscapeSqlText(Strings.Right(cboQuarter.Text, 1))
-            strSQL = "Delete From TDS_Form16A_PaymentSummary  Where AssesseeNo =" & lblAssesseeNo.Text & " And Quarter = 'Quarter-" & strQuarterNo & "' And CertificateID IN (Select CertificateID From TDS_Form16A Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAYText & "' And Quarter = 'Quarter-" & strQuarterNo & "' And CertificateGeneratedFrom = 'NonResidenceComputation' )"
+            strSQL = "Delete From TDS_Form16A_PaymentSummary  Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAYText & "' And Quarter = 'Quarter-" & strQuarterNo & "' And CertificateID IN (Select CertificateID From TDS_Form16A Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAYText & "' And Quarter = 'Quarter-" & strQuarterNo & "' And CertificateGeneratedFrom = 'NonResidenceComputation' )"
             RunSql(strSQL)
-            strSQL = "Delete From TDS_Form16A_AnnexureI  Where AssesseeNo =" & lblAssesseeNo.Text & " And Quarter = 'Quarter-" & strQuarterNo & "' And CertificateID IN (Select CertificateID From TDS_Form16A Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAYText & "' And Quarter = 'Quarter-" & strQuarterNo & "' And CertificateGeneratedFrom = 'NonResidenceComputation' )"
+            strSQL = "Delete From TDS_Form16A_AnnexureI  Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAYText & "' And Quarter = 'Quarter-" & strQuarterNo & "' And CertificateID IN (Select CertificateID From TDS_Form16A Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAYText & "' And Quarter = 'Quarter-" & strQuarterNo & "' And CertificateGeneratedFrom = 'NonResidenceComputation' )"
             RunSql(strSQL)
-            strSQL = "Delete From TDS_Form16A_AnnexureII  Where AssesseeNo =" & lblAssesseeNo.Text & " And Quarter = 'Quarter-" & strQuarterNo & "' And CertificateID IN (Select CertificateID From TDS_Form16A Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAYText & "' And Quarter = 'Quarter-" & strQuarterNo & "' And CertificateGeneratedFrom = 'NonResidenceComputation' )"
+            strSQL = "Delete From TDS_Form16A_AnnexureII  Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAYText & "' And Quarter = 'Quarter-" & strQuarterNo & "' And CertificateID IN (Select CertificateID From TDS_Form16A Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAYText & "' And Quarter = 'Quarter-" & strQuarterNo & "' And CertificateGeneratedFrom = 'NonResidenceComputation' )"
             RunSql(strSQL)
             strSQL = "Delete From TDS_Form16A Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAYText & "' And Quarter = 'Quarter-" & strQuarterNo & "' And CertificateGeneratedFrom = 'NonResidenceComputation'"
             RunSql(strSQL)
@@ -159,6 +159,8 @@ Partial Public Class frmForm131_16A
 
                 strDeducteeName = Trim(IIf(IsDBNull(drBatch.Item("DeducteeName")), "", drBatch.Item("DeducteeName")))
                 strPAN = Trim(IIf(IsDBNull(drBatch.Item("PAN")), "", drBatch.Item("PAN")))
+
+                If strPANKey = strPAN Then Continue For
 
                 If strPANKey <> strPAN Then
                     lngLastCertificateNo = lngLastCertificateNo + 1
@@ -483,13 +485,15 @@ Partial Public Class frmForm131_16A
                 strDeducteeName = IIf(IsDBNull(drBatch.Item("DeducteeName")), "", drBatch.Item("DeducteeName"))
                 strPAN = IIf(IsDBNull(drBatch.Item("PAN")), "", drBatch.Item("PAN"))
 
-                If strDeducteeName <> strDeducteeOldName Then
+                If strDeducteeName <> strDeducteeOldName Or lngDeducteeCounter = 1 Then
                     lngLastCertificateNo = lngLastCertificateNo + 1
 
                     If lngDeducteeCounter = 1 Then
                         lngCertificateID = -1
                     End If
                 End If
+
+                If lngLastCertificateNo = lngCertificateID Then Continue For
 
                 If lngLastCertificateNo <> lngCertificateID Then
 
@@ -527,7 +531,7 @@ Partial Public Class frmForm131_16A
                         strSQL = "Select Sum(TotalTDS)as TotalTaxDeducted, sum(TotalTDS) As TotalTaxDeposited From " & strSQLDeduction & " " &
                                 " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter ='" & strQuarterText & "' And ReturnType = '" & IIf(blnIsRevisedReturn = True, "Revised", "Original") & "'" &
                                 " And isnull(UpdationMode,'') <> 'Delete'" &
-                                " And DeducteeName = '" & EscapeSqlText(strDeducteeName) & "'"
+                                " And DeducteeName = '" & EscapeSqlText(strDeducteeName) & "' And PAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID')"
                         Dim rsTemp2 As SqlDataReader
                         rsTemp2 = GetReader(strSQL)
 
@@ -541,7 +545,7 @@ Partial Public Class frmForm131_16A
                         strSQL = "Select Sum(TotalTDS)as TotalTaxDeducted, sum(TotalTDS) As TotalTaxDeposited From " & strSQLDeduction & " " &
                                " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter ='" & strQuarterText & "' And ReturnType = '" & IIf(blnIsRevisedReturn = True, "Revised", "Original") & "'" &
                                " And ifnull(UpdationMode,'') <> 'Delete'" &
-                               " And DeducteeName = '" & EscapeSqlText(strDeducteeName) & "'"
+                               " And DeducteeName = '" & EscapeSqlText(strDeducteeName) & "' And PAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID')"
                         Dim rsTemp2 As MySqlDataReader
                         rsTemp2 = GetReaderMysql(strSQL)
 
@@ -562,7 +566,7 @@ Partial Public Class frmForm131_16A
                 If blnIsMySql = False Then
                     strSQL = "Select A.AmountPaid, A.ReturnSecCode as SectionCode, A.PaymentDate " &
                             "From " & strSQLDeduction & " A Left Join  " &
-                            "(Select AssesseeNo, ReturnType, ChallanID From " & strSQLDeposit & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnIsRevisedReturn = True, "Revised", "Original") & "'  ) B on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & IIf(blnIsRevisedReturn = True, "Revised", "Original") & "' And A.Quarter='" & strQuarterText & "' And DeducteeName = '" & EscapeSqlText(strDeducteeName) & "' And isnull(A.UpdationMode,'') Not IN ('Delete') "
+                            "(Select AssesseeNo, ReturnType, ChallanID From " & strSQLDeposit & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnIsRevisedReturn = True, "Revised", "Original") & "'  ) B on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & IIf(blnIsRevisedReturn = True, "Revised", "Original") & "' And A.Quarter='" & strQuarterText & "' And DeducteeName = '" & EscapeSqlText(strDeducteeName) & "' And A.PAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID') And isnull(A.UpdationMode,'') Not IN ('Delete') "
                     Dim rsTemp22 As SqlDataReader
                     rsTemp22 = GetReader(strSQL)
                     Do While rsTemp22.Read
@@ -590,7 +594,7 @@ Partial Public Class frmForm131_16A
                 Else
                     strSQL = "Select A.AmountPaid, A.ReturnSecCode as SectionCode, A.PaymentDate " &
                            "From " & strSQLDeduction & " A Left Join  " &
-                           "(Select AssesseeNo, ReturnType, ChallanID From " & strSQLDeposit & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnIsRevisedReturn = True, "Revised", "Original") & "'  ) B on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & IIf(blnIsRevisedReturn = True, "Revised", "Original") & "' And A.Quarter='" & strQuarterText & "' And DeducteeName = '" & EscapeSqlText(strDeducteeName) & "' And ifnull(A.UpdationMode,'') Not IN ('Delete') "
+                           "(Select AssesseeNo, ReturnType, ChallanID From " & strSQLDeposit & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnIsRevisedReturn = True, "Revised", "Original") & "'  ) B on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & IIf(blnIsRevisedReturn = True, "Revised", "Original") & "' And A.Quarter='" & strQuarterText & "' And DeducteeName = '" & EscapeSqlText(strDeducteeName) & "' And A.PAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID') And ifnull(A.UpdationMode,'') Not IN ('Delete') "
                     Dim rsTemp22 As MySqlDataReader
                     rsTemp22 = GetReaderMysql(strSQL)
                     Do While rsTemp22.Read
@@ -623,7 +627,7 @@ Partial Public Class frmForm131_16A
                             "Left Join  " &
                             "(Select AssesseeNo,  ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo From " & strSQLDeposit & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnIsRevisedReturn = True, "Revised", "Original") & "' " &
                             " And Upper( Left(ModeOfDeposite,1) ) = 'B' ) B on A.AssesseeNo = B.AssesseeNo And  A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID Where A.AssesseeNo =" & lblAssesseeNo.Text & " And  isnull(A.UpdationMode,'') Not IN ('Delete') " &
-                            " And A.ReturnType = '" & IIf(blnIsRevisedReturn = True, "Revised", "Original") & "'  And A.Quarter ='" & strQuarterText & "' And RTrim(LTrim(DeducteeName)) = '" & EscapeSqlText(strDeducteeName) & "' " &
+                            " And A.ReturnType = '" & IIf(blnIsRevisedReturn = True, "Revised", "Original") & "'  And A.Quarter ='" & strQuarterText & "' And RTrim(LTrim(DeducteeName)) = '" & EscapeSqlText(strDeducteeName) & "' And A.PAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID') " &
                             "Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo"
                 Else
                     strSQL = "Select A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDS) as TotalTaxDeposited  " &
@@ -631,7 +635,7 @@ Partial Public Class frmForm131_16A
                            "Left Join  " &
                            "(Select AssesseeNo,  ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo From " & strSQLDeposit & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnIsRevisedReturn = True, "Revised", "Original") & "' " &
                            " And Upper( Left(ModeOfDeposite,1) ) = 'B' ) B on A.AssesseeNo = B.AssesseeNo And  A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID Where A.AssesseeNo =" & lblAssesseeNo.Text & " And  ifnull(A.UpdationMode,'') Not IN ('Delete') " &
-                           " And A.ReturnType = '" & IIf(blnIsRevisedReturn = True, "Revised", "Original") & "'  And A.Quarter ='" & strQuarterText & "' And RTrim(LTrim(DeducteeName)) = '" & EscapeSqlText(strDeducteeName) & "' " &
+                           " And A.ReturnType = '" & IIf(blnIsRevisedReturn = True, "Revised", "Original") & "'  And A.Quarter ='" & strQuarterText & "' And RTrim(LTrim(DeducteeName)) = '" & EscapeSqlText(strDeducteeName) & "' And A.PAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID') " &
                            "Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo"
                 End If
 
@@ -680,7 +684,7 @@ Partial Public Class frmForm131_16A
                             "Left Join  " &
                             "(Select AssesseeNo, BSRCode, DateOfDeposit, ChallanID,ReturnType, ChallanNo From " & strSQLDeposit & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnIsRevisedReturn = True, "Revised", "Original") & "' " &
                             " And ( Upper( Left(ModeOfDeposite,1) ) = 'C' Or ModeOfDeposite IS NULL or Upper( ModeOfDeposite ) = ''  )) B on A.AssesseeNo = B.AssesseeNo and  A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID Where A.AssesseeNo =" & lblAssesseeNo.Text & " And isnull(A.UpdationMode,'') Not IN ('Delete') " &
-                            " And A.ReturnType = '" & IIf(blnIsRevisedReturn = True, "Revised", "Original") & "'  And A.Quarter ='" & strQuarterText & "'  And RTrim(LTrim(DeducteeName)) = '" & EscapeSqlText(strDeducteeName) & "' " &
+                            " And A.ReturnType = '" & IIf(blnIsRevisedReturn = True, "Revised", "Original") & "'  And A.Quarter ='" & strQuarterText & "'  And RTrim(LTrim(DeducteeName)) = '" & EscapeSqlText(strDeducteeName) & "' And A.PAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID') " &
                             "Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo"
                 Else
                     strSQL = "Select A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDS) as TotalTaxDeposited  " &
@@ -688,7 +692,7 @@ Partial Public Class frmForm131_16A
                            "Left Join  " &
                            "(Select AssesseeNo, BSRCode, DateOfDeposit, ChallanID,ReturnType, ChallanNo From " & strSQLDeposit & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnIsRevisedReturn = True, "Revised", "Original") & "' " &
                            " And ( Upper( Left(ModeOfDeposite,1) ) = 'C' Or ModeOfDeposite IS NULL or Upper( ModeOfDeposite ) = ''  )) B on A.AssesseeNo = B.AssesseeNo and  A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID Where A.AssesseeNo =" & lblAssesseeNo.Text & " And ifnull(A.UpdationMode,'') Not IN ('Delete') " &
-                           " And A.ReturnType = '" & IIf(blnIsRevisedReturn = True, "Revised", "Original") & "'  And A.Quarter ='" & strQuarterText & "'  And RTrim(LTrim(DeducteeName)) = '" & EscapeSqlText(strDeducteeName) & "' " &
+                           " And A.ReturnType = '" & IIf(blnIsRevisedReturn = True, "Revised", "Original") & "'  And A.Quarter ='" & strQuarterText & "'  And RTrim(LTrim(DeducteeName)) = '" & EscapeSqlText(strDeducteeName) & "' And A.PAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID') " &
                            "Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo"
                 End If
                 If blnIsMySql = False Then
