@@ -177,7 +177,7 @@ Partial Public Class frmForm131_16A
                 ' or non-numeric text adds 0. It always reads "." as the decimal point, whatever
                 ' the regional setting. Each pass reads the running total back from the text box,
                 ' so rows 100, 250.5 and blank give "350.5".
-                txtAmtPaidTotal.Text = Val(txtAmtPaidTotal.Text) + Val(sprPaymentSummary_Sheet1.Cells(Cnt, 0).Value)
+                txtAmtPaidTotal.Text = (Val(txtAmtPaidTotal.Text) + Val(sprPaymentSummary_Sheet1.Cells(Cnt, 0).Value)).ToString(System.Globalization.CultureInfo.InvariantCulture)
 
             Next
         End If
