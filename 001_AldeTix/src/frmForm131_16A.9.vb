@@ -68,15 +68,15 @@ Partial Public Class frmForm131_16A
                             " of F.Y. " & frmAssesseeIndex.cboFY.Text & " And assign the Auto Certificate No. Freshly" & _
                             " Do you want to continue ? (Yes/No)", MsgBoxStyle.YesNo + MsgBoxStyle.Information) = MsgBoxResult.Yes Then
 
-            strSql = "Delete From TDS_Form16A_PaymentSummary  Where AssesseeNo =" & lblAssesseeNo.Text & " And Quarter = '" & strQuarter & "' And CertificateID IN (Select CertificateID From TDS_Form16A Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAY & "' And Quarter = '" & strQuarter & "' And CertificateGeneratedFrom = '27Q' )"
+            strSql = "Delete From TDS_Form16A_PaymentSummary  Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAY & "' And Quarter = '" & strQuarter & "' And CertificateID IN (Select CertificateID From TDS_Form16A Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAY & "' And Quarter = '" & strQuarter & "' And CertificateGeneratedFrom = '27Q' )"
 
             Connect.RunSql(strSql)
 
-            strSql = "Delete From TDS_Form16A_AnnexureI  Where AssesseeNo =" & lblAssesseeNo.Text & " And Quarter = '" & strQuarter & "' And CertificateID IN (Select CertificateID From TDS_Form16A Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAY & "' And Quarter = '" & strQuarter & "' And CertificateGeneratedFrom = '27Q' )"
+            strSql = "Delete From TDS_Form16A_AnnexureI  Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAY & "' And Quarter = '" & strQuarter & "' And CertificateID IN (Select CertificateID From TDS_Form16A Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAY & "' And Quarter = '" & strQuarter & "' And CertificateGeneratedFrom = '27Q' )"
 
             Connect.RunSql(strSql)
 
-            strSql = "Delete From TDS_Form16A_AnnexureII  Where AssesseeNo =" & lblAssesseeNo.Text & " And Quarter = '" & strQuarter & "' And CertificateID IN (Select CertificateID From TDS_Form16A Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAY & "' And Quarter = '" & strQuarter & "' And CertificateGeneratedFrom = '27Q' )"
+            strSql = "Delete From TDS_Form16A_AnnexureII  Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAY & "' And Quarter = '" & strQuarter & "' And CertificateID IN (Select CertificateID From TDS_Form16A Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAY & "' And Quarter = '" & strQuarter & "' And CertificateGeneratedFrom = '27Q' )"
 
             Connect.RunSql(strSql)
 
@@ -541,7 +541,7 @@ Partial Public Class frmForm131_16A
                     strPAN = Trim(IIf(IsDBNull(.Item("DudecteePAN")), "", .Item("DudecteePAN")))
 
 
-                    If strDeducteeName <> strName Then
+                    If strDeducteeName <> strName Or lng = 1 Then
                         lngCertID = lngCertID + 1
                         If lng = 1 Then
                             lngChallanNoToGen = -1
@@ -581,7 +581,7 @@ Partial Public Class frmForm131_16A
 
                         If blnIsMySql = False Then
                             strSql = "Select Sum(TotalTaxDeducted)as TotalTaxDeducted, sum(TotalTaxDeposited) As TotalTaxDeposited From " & strTableName1 & " T  Where AssesseeNo = " & lblAssesseeNo.Text & "  And ReturnType = '" & IIf(blnIsRevised = True, "Revised", "Original") & "'" & _
-                                    " And Isnull(UpdationMode,'') <> '" & "Delete" & "'" & " And DudecteeName = '" & Replace(strName, "'", "''") & "'"
+                                    " And Isnull(UpdationMode,'') <> '" & "Delete" & "'" & " And DudecteeName = '" & Replace(strName, "'", "''") & "' And DudecteePAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID')"
 
                             Dim rsTDS As SqlDataReader
 
@@ -596,7 +596,7 @@ Partial Public Class frmForm131_16A
 
                         Else
                             strSql = "Select Sum(TotalTaxDeducted)as TotalTaxDeducted, sum(TotalTaxDeposited) As TotalTaxDeposited From " & strTableName1 & " T  Where AssesseeNo = " & lblAssesseeNo.Text & "  And ReturnType = '" & IIf(blnIsRevised = True, "Revised", "Original") & "'" & _
-                                " And Ifnull(UpdationMode,'') <> '" & "Delete" & "'" & " And DudecteeName = '" & Replace(strName, "'", "''") & "'"
+                                " And Ifnull(UpdationMode,'') <> '" & "Delete" & "'" & " And DudecteeName = '" & Replace(strName, "'", "''") & "' And DudecteePAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID')"
 
                             Dim rsTDS As MySqlDataReader
 
@@ -624,7 +624,7 @@ Partial Public Class frmForm131_16A
                                                 " and A.ReturnType = B.ReturnType " & _
                                                 " And A.ChallanRowNo = B.SrNo" & _
                                                 " Where A.AssesseeNo =" & lblAssesseeNo.Text & _
-                                                " And A.ReturnType = '" & IIf(blnIsRevised = True, "Revised", "Original") & "' And DudecteeName = '" & Replace(strName, "'", "''") & "' And Isnull(A.UpdationMode ,'') Not IN ('Delete') "
+                                                " And A.ReturnType = '" & IIf(blnIsRevised = True, "Revised", "Original") & "' And DudecteeName = '" & Replace(strName, "'", "''") & "' And DudecteePAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID') And Isnull(A.UpdationMode ,'') Not IN ('Delete') "
 
                             Dim rsTDS As SqlDataReader
 
@@ -662,7 +662,7 @@ Partial Public Class frmForm131_16A
                                                 " and A.ReturnType = B.ReturnType " & _
                                                 " And A.ChallanRowNo = B.SrNo" & _
                                                 " Where A.AssesseeNo =" & lblAssesseeNo.Text & _
-                                                " And A.ReturnType = '" & IIf(blnIsRevised = True, "Revised", "Original") & "' And DudecteeName = '" & Replace(strName, "'", "''") & "' And Ifnull(A.UpdationMode ,'') Not IN ('Delete') "
+                                                " And A.ReturnType = '" & IIf(blnIsRevised = True, "Revised", "Original") & "' And DudecteeName = '" & Replace(strName, "'", "''") & "' And DudecteePAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID') And Ifnull(A.UpdationMode ,'') Not IN ('Delete') "
 
                             Dim rsTDS As MySqlDataReader
 
@@ -701,7 +701,7 @@ Partial Public Class frmForm131_16A
                                 " And  Upper( Left(ModeOfDeposit,1) ) = 'B'" & _
                                 " ) B on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType And A.ChallanRowNo = B.SrNo" & _
                                 " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And Isnull(A.UpdationMode,'') Not IN ('Delete') " & _
-                                " And A.ReturnType = '" & IIf(blnIsRevised = True, "Revised", "Original") & "' And DudecteeName = '" & Replace(strName, "'", "''") & "'" & _
+                                " And A.ReturnType = '" & IIf(blnIsRevised = True, "Revised", "Original") & "' And DudecteeName = '" & Replace(strName, "'", "''") & "' And DudecteePAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID')" & _
                                 " Group By A.ChallanRowNo ,  B.BankBranchCode, B.DateOfChallan , B.ChallanNo"
 
                             Dim rChal As SqlDataReader
@@ -733,7 +733,7 @@ Partial Public Class frmForm131_16A
                                 " And  Upper( Left(ModeOfDeposit,1) ) = 'B'" & _
                                 " ) B on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType And A.ChallanRowNo = B.SrNo" & _
                                 " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And Ifnull(A.UpdationMode,'') Not IN ('Delete') " & _
-                                " And A.ReturnType = '" & IIf(blnIsRevised = True, "Revised", "Original") & "' And DudecteeName = '" & Replace(strName, "'", "''") & "'" & _
+                                " And A.ReturnType = '" & IIf(blnIsRevised = True, "Revised", "Original") & "' And DudecteeName = '" & Replace(strName, "'", "''") & "' And DudecteePAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID')" & _
                                 " Group By A.ChallanRowNo ,  B.BankBranchCode, B.DateOfChallan , B.ChallanNo"
 
                             Dim rChal As MySqlDataReader
@@ -767,7 +767,7 @@ Partial Public Class frmForm131_16A
                                " And ( Upper( Left(ModeOfDeposit,1) ) = 'C' Or ModeOfDeposit IS NULL or Upper( ModeOfDeposit ) = '' )" & _
                                ") B on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType And A.ChallanRowNo = B.SrNo" & _
                                " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And Isnull(A.UpdationMode,'') Not IN ('Delete') " & _
-                               " And A.ReturnType = '" & IIf(blnIsRevised = True, "Revised", "Original") & "' And DudecteeName = '" & Replace(strName, "'", "''") & "'" & _
+                               " And A.ReturnType = '" & IIf(blnIsRevised = True, "Revised", "Original") & "' And DudecteeName = '" & Replace(strName, "'", "''") & "' And DudecteePAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID')" & _
                                " Group By A.ChallanRowNo ,  B.BankBranchCode, B.DateOfChallan , B.ChallanNo"
 
                             Dim rChal As SqlDataReader
@@ -799,7 +799,7 @@ Partial Public Class frmForm131_16A
                                " And ( Upper( Left(ModeOfDeposit,1) ) = 'C' Or ModeOfDeposit IS NULL or Upper( ModeOfDeposit ) = '' )" & _
                                ") B on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType And A.ChallanRowNo = B.SrNo" & _
                                " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And Ifnull(A.UpdationMode,'') Not IN ('Delete') " & _
-                               " And A.ReturnType = '" & IIf(blnIsRevised = True, "Revised", "Original") & "' And DudecteeName = '" & Replace(strName, "'", "''") & "'" & _
+                               " And A.ReturnType = '" & IIf(blnIsRevised = True, "Revised", "Original") & "' And DudecteeName = '" & Replace(strName, "'", "''") & "' And DudecteePAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID')" & _
                                " Group By A.ChallanRowNo ,  B.BankBranchCode, B.DateOfChallan , B.ChallanNo"
 
                             Dim rChal As MySqlDataReader
