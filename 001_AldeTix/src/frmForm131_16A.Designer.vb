@@ -1797,7 +1797,7 @@ Partial Class frmForm131_16A
         DateTimeCellType3.DateTimeFormat = FarPoint.Win.Spread.CellType.DateTimeFormat.UserDefined
         DateTimeCellType3.TimeDefault = New Date(2014, 8, 27, 15, 20, 6, 0)
         DateTimeCellType3.UserDefinedFormat = "dd/MM/yyyy"
-        Me.sprAnnexureI_Sheet1.Columns.Get(4).CellType = DateTimeCellType3
+        Me.sprAnnexureI_Sheet1.Columns.Get(3).CellType = DateTimeCellType3
         Me.sprAnnexureI_Sheet1.Columns.Get(4).Label = "Status of Matching with Form No. 137"
         Me.sprAnnexureI_Sheet1.Columns.Get(4).Width = 190.0!
         Me.sprAnnexureI_Sheet1.DataAutoCellTypes = False
