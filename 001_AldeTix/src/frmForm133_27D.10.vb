@@ -36,7 +36,7 @@ Partial Public Class frmForm133_27D
 
         ' The folder must already exist; it is not created here.
         If Directory.Exists(txtPath.Text) = False Then
-            MsgBox("Path does not exists. Please give correct Path", MsgBoxStyle.Information Or MsgBoxStyle.Critical, MsgBoxStyle.OkOnly)
+            MsgBox("Path does not exists. Please give correct Path", MsgBoxStyle.Critical Or MsgBoxStyle.OkOnly)
 
         Else
 
@@ -77,12 +77,15 @@ Partial Public Class frmForm133_27D
 
                 ' replace this text from saved Certificate Name
                 PathStr = Replace(PathStr, "(", " ")
-                ' Only these five characters are replaced with spaces. The rest of the name is
-                ' used as typed.
+                ' These five characters, and any character not allowed in a file name, are
+                ' replaced with spaces. The rest of the name is used as typed.
                 PathStr = Replace(PathStr, "*", " ")
                 PathStr = Replace(PathStr, "/", " ")
                 PathStr = Replace(PathStr, "'", " ")
                 PathStr = Replace(PathStr, ")", " ")
+                For Each invalidChar As Char In System.IO.Path.GetInvalidFileNameChars()
+                    PathStr = PathStr.Replace(invalidChar, " "c)
+                Next
 
                 PathStr = PathStr & ".pdf"
 
@@ -132,6 +135,7 @@ err_Renamed:
         Dim result As Boolean = True
         ' The last argument True keeps only certificates that pass validation.
         Dim collection As X509Certificate2Collection = store.Certificates.Find(X509FindType.FindByIssuerName, "", True)
+        store.Close()
         If collection.Count = 0 Then
             MessageBox.Show("You don't have any valid digital certificate installed. Digital Signing of Certificate Failed. Checked USB Token is pluged in or not.", "Information", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
             Return
@@ -209,6 +213,7 @@ err_Renamed:
         Dim appdfph As iTextSharp.text.pdf.PdfReader
         Dim watermarkPdfStamp As iTextSharp.text.pdf.PdfStamper
         Dim names As Object
+        Dim flPdfToBeSigned As FileStream = Nothing
         'Create the Pdf reader object to read
         ' the certificate to be signed
         Dim reader As New iTextSharp.text.pdf.PdfReader(CertificateToSign)
@@ -223,9 +228,9 @@ err_Renamed:
         For iPage = 1 To iPageCount
             If SignatureAllPages = True Then
                 'Create the File Stream to write the new certificate
-                Dim flPdfToBeSigned As New FileStream( _
+                flPdfToBeSigned = New FileStream( _
                     SignedCertificate.Substring(0, SignedCertificate.Length - 4) & iPage.ToString & ".pdf", _
-                    FileMode.OpenOrCreate, FileAccess.Write)
+                    FileMode.Create, FileAccess.Write)
 
 
                 If strPasswordToSet = "" Then
@@ -311,7 +316,7 @@ err_Renamed:
                 signatureAppearance.SetVisibleSignature(New iTextSharp.text.Rectangle(_documentWidth - 200 - _iMarginLeft, _iMarginBottom, _documentWidth - 200 - _iMarginLeft + Val(200), _iMarginBottom + 25), iPage, Nothing)
 
                 signatureAppearance.Layer2Text = GetCustomSignature(cert, SignatureReason, SignatureLocation)
-                Dim externalSignature As IExternalSignature = New X509Certificate2Signature(cert, "SHA-1")
+                Dim externalSignature As IExternalSignature = New X509Certificate2Signature(cert, "SHA-256")
 
                 ' A size estimate of 0 leaves the space reserved for the signature to iText.
                 MakeSignature.SignDetached(signatureAppearance, externalSignature, chain, Nothing, Nothing, Nothing, 0, CryptoStandard.CMS)
@@ -327,9 +332,9 @@ err_Renamed:
                 ' before the loop ends.
                 If iPage = iPageCount Then
                     'Create the File Stream to write the new certificate
-                    Dim flPdfToBeSigned As New FileStream( _
+                    flPdfToBeSigned = New FileStream( _
                         SignedCertificate, _
-                        FileMode.OpenOrCreate, FileAccess.Write)
+                        FileMode.Create, FileAccess.Write)
 
 
                     If strPasswordToSet = "" Then
@@ -401,7 +406,7 @@ err_Renamed:
 
                     signatureAppearance.SetVisibleSignature(New iTextSharp.text.Rectangle(_documentWidth - 200 - _iMarginLeft, _iMarginBottom, _documentWidth - 200 - _iMarginLeft + 200, _iMarginBottom + 25), iPage, Nothing)
                     signatureAppearance.Layer2Text = GetCustomSignature(cert, SignatureReason, SignatureLocation)
-                    Dim externalSignature As IExternalSignature = New X509Certificate2Signature(cert, "SHA-1")
+                    Dim externalSignature As IExternalSignature = New X509Certificate2Signature(cert, "SHA-256")
                     MakeSignature.SignDetached(signatureAppearance, externalSignature, chain, Nothing, Nothing, Nothing, 0, CryptoStandard.CMS)
                     watermarkPdfStamp.Close()
                     Exit For
@@ -482,7 +487,11 @@ ErrorGoHere:
         ' already written stay on disk.
         CreateSignatureAllPages = False
         MsgBox(Err.Description, vbInformation)
-        Resume Exit_Function
+        Resume Error_Cleanup
+Error_Cleanup:
+        On Error Resume Next
+        If Not reader Is Nothing Then reader.Close()
+        If Not flPdfToBeSigned Is Nothing Then flPdfToBeSigned.Close()
     End Function
 
     ''' <summary>
