@@ -99,7 +99,7 @@ Partial Public Class frmForm133_27D
                 txtDeductorAddress.Text = txtDeductorAddress.Text & ", " & frmAssesseeIndex.txtArea.Text
             End If
         End If
-        If frmAssesseeIndex.mskPIN.Text <> "" Or frmAssesseeIndex.mskPIN.Text <> "______" Then
+        If frmAssesseeIndex.mskPIN.Text <> "" And frmAssesseeIndex.mskPIN.Text <> "______" Then
             If txtDeductorAddress.Text = "" Then
                 txtDeductorAddress.Text = frmAssesseeIndex.txtCity.Text & "," & frmAssesseeIndex.txtDistrict.Text & ", " & "Pin-" & frmAssesseeIndex.mskPIN.Text
             Else
