@@ -8,6 +8,7 @@ Partial Public Class frmForm133_27D
         Dim blnNew As Boolean
         Dim lngCertificateID As Long
         Dim strSql As String
+        Dim strMainSql As String
         Dim drForm27D As DataRow
         Dim dtForm27D As DataTable
         Dim drAnnexureI As DataRow
@@ -29,18 +30,16 @@ Partial Public Class frmForm133_27D
             lngCertificateID = Val(lblCertificateID.Text)
         End If
 
-        strSql = "Select * From TDS_Form27D Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & txtAY.Text & "' And Quarter = 'Quarter-" & Microsoft.VisualBasic.Right(cboQuarter.Text, 1) & "' And CertificateID =" & lngCertificateID
+        strSql = "Select * From TDS_Form27D Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & SqlText(txtAY.Text) & "' And Quarter = 'Quarter-" & Microsoft.VisualBasic.Right(cboQuarter.Text, 1) & "' And CertificateID =" & lngCertificateID
+        strMainSql = strSql
 
         dtForm27D = New DataTable
         DataGateway.CheckDatabaseConnection()
         dtForm27D = Connect.GetTable(strSql)
 
-        'Update Main form
-        UpdateDataSet(strSql, dtForm27D)
-
         'Update the CertificateID of main form
         If blnNew Then
-            strSql = "Select Max(CertificateID)as MaxID From TDS_Form27D  Where AssesseeNo =" & lblAssesseeNo.Text & " And AY = '" & txtAY.Text & "'"
+            strSql = "Select Max(CertificateID)as MaxID From TDS_Form27D  Where AssesseeNo =" & lblAssesseeNo.Text & " And AY = '" & SqlText(txtAY.Text) & "'"
             If blnIsMySql = False Then
                 sdrSql = Connect.GetReader(strSql)
                 If sdrSql.Read Then
@@ -107,13 +106,16 @@ Partial Public Class frmForm133_27D
             dtForm27D.Rows.Add(drForm27D)
         End If
 
+        'Update Main form
+        UpdateDataSet(strMainSql, dtForm27D)
+
         'Now Loop for each Annexure 
         'Annexure-I
         dtAnnexureI = New DataTable
-        strSql = "Delete From TDS_Form27D_AnnexureI Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & txtAY.Text & "' And Quarter = 'Quarter-" & Microsoft.VisualBasic.Right(cboQuarter.Text, 1) & "' And CertificateID =" & lngCertificateID
+        strSql = "Delete From TDS_Form27D_AnnexureI Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & SqlText(txtAY.Text) & "' And Quarter = 'Quarter-" & Microsoft.VisualBasic.Right(cboQuarter.Text, 1) & "' And CertificateID =" & lngCertificateID
         RunSql(strSql)
 
-        strSql = "Select * From TDS_Form27D_AnnexureI Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & txtAY.Text & "' And Quarter = 'Quarter-" & Microsoft.VisualBasic.Right(cboQuarter.Text, 1) & "' And CertificateID =" & lngCertificateID
+        strSql = "Select * From TDS_Form27D_AnnexureI Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & SqlText(txtAY.Text) & "' And Quarter = 'Quarter-" & Microsoft.VisualBasic.Right(cboQuarter.Text, 1) & "' And CertificateID =" & lngCertificateID
         dtAnnexureI = Connect.GetTable(strSql)
 
         For i = 0 To sprAnnexureI_Sheet1.NonEmptyRowCount - 1
@@ -136,10 +138,10 @@ Partial Public Class frmForm133_27D
 
         ''Annexure-II
         dtAnnexureII = New DataTable
-        strSql = "Delete From TDS_Form27D_AnnexureII Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & txtAY.Text & "' And Quarter = 'Quarter-" & Microsoft.VisualBasic.Right(cboQuarter.Text, 1) & "' And CertificateID =" & lngCertificateID
+        strSql = "Delete From TDS_Form27D_AnnexureII Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & SqlText(txtAY.Text) & "' And Quarter = 'Quarter-" & Microsoft.VisualBasic.Right(cboQuarter.Text, 1) & "' And CertificateID =" & lngCertificateID
         RunSql(strSql)
 
-        strSql = "Select * From TDS_Form27D_AnnexureII Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & txtAY.Text & "' And Quarter = 'Quarter-" & Microsoft.VisualBasic.Right(cboQuarter.Text, 1) & "' And CertificateID =" & lngCertificateID
+        strSql = "Select * From TDS_Form27D_AnnexureII Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & SqlText(txtAY.Text) & "' And Quarter = 'Quarter-" & Microsoft.VisualBasic.Right(cboQuarter.Text, 1) & "' And CertificateID =" & lngCertificateID
         dtAnnexureII = Connect.GetTable(strSql)
 
         For i = 0 To sprAnnexureII_Sheet1.NonEmptyRowCount - 1
@@ -158,10 +160,10 @@ Partial Public Class frmForm133_27D
         Next
         UpdateDataSet(strSql, dtAnnexureII)
         dtPaymentSummary = New DataTable ' Payment Summary
-        strSql = "Delete From TDS_Form27D_PaymentSummary Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & txtAY.Text & "' And Quarter = 'Quarter-" & Microsoft.VisualBasic.Right(cboQuarter.Text, 1) & "' And CertificateID =" & lngCertificateID
+        strSql = "Delete From TDS_Form27D_PaymentSummary Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & SqlText(txtAY.Text) & "' And Quarter = 'Quarter-" & Microsoft.VisualBasic.Right(cboQuarter.Text, 1) & "' And CertificateID =" & lngCertificateID
         RunSql(strSql)
 
-        strSql = "Select * From TDS_Form27D_PaymentSummary Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & txtAY.Text & "' And Quarter = 'Quarter-" & Microsoft.VisualBasic.Right(cboQuarter.Text, 1) & "' And CertificateID =" & lngCertificateID
+        strSql = "Select * From TDS_Form27D_PaymentSummary Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & SqlText(txtAY.Text) & "' And Quarter = 'Quarter-" & Microsoft.VisualBasic.Right(cboQuarter.Text, 1) & "' And CertificateID =" & lngCertificateID
         dtPaymentSummary = Connect.GetTable(strSql)
 
         For i = 0 To sprPaymentSummary_Sheet1.NonEmptyRowCount - 1
