@@ -423,7 +423,7 @@ Partial Public Class frmForm133_27D
             strNewPartyName = IIf(IsDBNull(rowTemp("PartyName")), "", rowTemp("PartyName"))
             strNewPartyPAN = IIf(IsDBNull(rowTemp("PartyPAN")), "", rowTemp("PartyPAN"))
 
-            If strOldPartyName <> strNewPartyName Then
+            If strOldPartyName <> strNewPartyName Or intCounter = 1 Then
                 lngCertificateID = lngCertificateID + 1
 
                 If intCounter = 1 Then
@@ -468,7 +468,7 @@ Partial Public Class frmForm133_27D
                 rowCert("Quarter") = "Quarter-" & Microsoft.VisualBasic.Right(cboQuarter.Text, 1)
                 rowCert("ReceiptNumber") = txtReceiptNumber.Text
 
-                strQuery = "Select Sum(TotalTaxCollected)as TotalTaxCollected, sum(TotalTaxDeposited) As TotalTaxDeposited From " & strTCSTable & " " & " Where AssesseeNo = " & lblAssesseeNo.Text & " " & " And ReturnType = '" & IIf(blnRevisedFlag, "Revised", "Original") & "' And UpdationMode <> 'Delete'" & " And PartyName = '" & Replace(strNewPartyName, "'", "''") & "'"
+                strQuery = "Select Sum(TotalTaxCollected)as TotalTaxCollected, sum(TotalTaxDeposited) As TotalTaxDeposited From " & strTCSTable & " " & " Where AssesseeNo = " & lblAssesseeNo.Text & " " & " And ReturnType = '" & IIf(blnRevisedFlag, "Revised", "Original") & "' And UpdationMode <> 'Delete'" & " And PartyName = '" & Replace(strNewPartyName, "'", "''") & "'" & " AND PartyPAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID')"
 
                 If blnIsMySql = False Then
                     Dim readerChallan As SqlDataReader = Connect.GetReader(strQuery)
@@ -499,7 +499,7 @@ Partial Public Class frmForm133_27D
 
                 ''Get the Payment Details
 
-                strQuery = "Select A.AmountOfPayment, A.CollectionCode, A.DateOfDebit From " & strTCSTable & " A" & " Left Join " & " (Select AssesseeNo, ReturnType, SrNo From " & strChallanTable & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnRevisedFlag, "Revised", "Original") & "'  ) B" & " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType And A.ChallanRowNo = B.SrNo" & " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & IIf(blnRevisedFlag, "Revised", "Original") & "'" & " And PartyName = '" & Replace(strNewPartyName, "'", "''") & "'" & " And A.UpdationMode Not IN ('Delete') "
+                strQuery = "Select A.AmountOfPayment, A.CollectionCode, A.DateOfDebit From " & strTCSTable & " A" & " Left Join " & " (Select AssesseeNo, ReturnType, SrNo From " & strChallanTable & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnRevisedFlag, "Revised", "Original") & "'  ) B" & " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType And A.ChallanRowNo = B.SrNo" & " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & IIf(blnRevisedFlag, "Revised", "Original") & "'" & " And PartyName = '" & Replace(strNewPartyName, "'", "''") & "'" & " AND PartyPAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID')" & " And A.UpdationMode Not IN ('Delete') "
 
                 If blnIsMySql = False Then
                     Dim readerPayments As SqlDataReader = Connect.GetReader(strQuery)
@@ -514,8 +514,8 @@ Partial Public Class frmForm133_27D
                         rowPayment("Quarter") = "Quarter-" & Microsoft.VisualBasic.Right(cboQuarter.Text, 1)
                         rowPayment("CertificateID") = lngCertificateID
                         rowPayment("AmountPaid") = Val(IIf(IsDBNull(readerPayments("AmountOfPayment")), 0, readerPayments("AmountOfPayment")))
-                        rowPayment("NatureOfPayment") = SectionDescription(Microsoft.VisualBasic.Left(IIf(IsDBNull(readerPayments("CollectionCode")), "", readerPayments("CollectionCode")), 1))
-                        rowPayment("SectionCode") = Microsoft.VisualBasic.Left(IIf(IsDBNull(readerPayments("CollectionCode")), "", readerPayments("CollectionCode")), 1)
+                        rowPayment("NatureOfPayment") = SectionDescription(Microsoft.VisualBasic.Left(IIf(IsDBNull(readerPayments("CollectionCode")), "", readerPayments("CollectionCode")), 4))
+                        rowPayment("SectionCode") = Microsoft.VisualBasic.Left(IIf(IsDBNull(readerPayments("CollectionCode")), "", readerPayments("CollectionCode")), 4)
                         rowPayment("DateOfPayment") = IIf(IsDBNull(readerPayments("DateOfDebit")), "", readerPayments("DateOfDebit"))
 
                         rsPayments.Rows.Add(rowPayment)
@@ -537,8 +537,8 @@ Partial Public Class frmForm133_27D
                         rowPayment("Quarter") = "Quarter-" & Microsoft.VisualBasic.Right(cboQuarter.Text, 1)
                         rowPayment("CertificateID") = lngCertificateID
                         rowPayment("AmountPaid") = Val(IIf(IsDBNull(readerPaymentsMy("AmountOfPayment")), 0, readerPaymentsMy("AmountOfPayment")))
-                        rowPayment("NatureOfPayment") = SectionDescription(Microsoft.VisualBasic.Left(IIf(IsDBNull(readerPaymentsMy("CollectionCode")), "", readerPaymentsMy("CollectionCode")), 1))
-                        rowPayment("SectionCode") = Microsoft.VisualBasic.Left(IIf(IsDBNull(readerPaymentsMy("CollectionCode")), "", readerPaymentsMy("CollectionCode")), 1)
+                        rowPayment("NatureOfPayment") = SectionDescription(Microsoft.VisualBasic.Left(IIf(IsDBNull(readerPaymentsMy("CollectionCode")), "", readerPaymentsMy("CollectionCode")), 4))
+                        rowPayment("SectionCode") = Microsoft.VisualBasic.Left(IIf(IsDBNull(readerPaymentsMy("CollectionCode")), "", readerPaymentsMy("CollectionCode")), 4)
                         rowPayment("DateOfPayment") = IIf(IsDBNull(readerPaymentsMy("DateOfDebit")), "", readerPaymentsMy("DateOfDebit"))
 
                         rsPayments.Rows.Add(rowPayment)
@@ -549,7 +549,7 @@ Partial Public Class frmForm133_27D
                 End If
 
                 'Get the Challan Details
-                strQuery = "Select A.ChallanRowNo ,  B.BankBranchCode, B.DateOfChallan , B.ChallanNo, sum(A.TotalTaxDeposited) as TotalTaxDeposited  From " & strTCSTable & " A" & " Left Join " & " (Select AssesseeNo, ReturnType, BankBranchCode,SrNo, DateOfChallan, ChallanNo From " & strChallanTable & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnRevisedFlag, "Revised", "Original") & "'  And Upper(Left(ModeOfDeposit,1)) = 'B'  )" & " B on A.AssesseeNo = B.AssesseeNo  and A.ReturnType = B.ReturnType And A.ChallanRowNo = B.SrNo" & " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.UpdationMode Not IN ('Delete') " & " And A.ReturnType = '" & IIf(blnRevisedFlag, "Revised", "Original") & "'" & " And PartyName = '" & Replace(strNewPartyName, "'", "''") & "'" & " Group By A.ChallanRowNo ,  B.BankBranchCode, B.DateOfChallan , B.ChallanNo"
+                strQuery = "Select A.ChallanRowNo ,  B.BankBranchCode, B.DateOfChallan , B.ChallanNo, sum(A.TotalTaxDeposited) as TotalTaxDeposited  From " & strTCSTable & " A" & " Left Join " & " (Select AssesseeNo, ReturnType, BankBranchCode,SrNo, DateOfChallan, ChallanNo From " & strChallanTable & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnRevisedFlag, "Revised", "Original") & "'  And Upper(Left(ModeOfDeposit,1)) = 'B'  )" & " B on A.AssesseeNo = B.AssesseeNo  and A.ReturnType = B.ReturnType And A.ChallanRowNo = B.SrNo" & " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.UpdationMode Not IN ('Delete') " & " And A.ReturnType = '" & IIf(blnRevisedFlag, "Revised", "Original") & "'" & " And PartyName = '" & Replace(strNewPartyName, "'", "''") & "'" & " AND PartyPAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID')" & " Group By A.ChallanRowNo ,  B.BankBranchCode, B.DateOfChallan , B.ChallanNo"
                 If blnIsMySql = False Then
 
                     Dim ReaderChallan1 As SqlDataReader = Connect.GetReader(strQuery)
@@ -600,7 +600,7 @@ Partial Public Class frmForm133_27D
                 End If
 
                 'Get the Challan Details
-                strQuery = "Select A.ChallanRowNo ,  B.BankBranchCode, B.DateOfChallan , B.ChallanNo, sum(A.TotalTaxDeposited) as TotalTaxDeposited  From " & strTCSTable & " A" & " Left Join " & " (Select AssesseeNo, ReturnType, BankBranchCode, SrNo, DateOfChallan, ChallanNo From " & strChallanTable & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnRevisedFlag, "Revised", "Original") & "'  And (Upper(Left(ModeOfDeposit,1)) = 'C' or ModeOfDeposit IS NULL or Upper(ModeOfDeposit) = '' ) )" & " B on A.AssesseeNo = B.AssesseeNo  and A.ReturnType = B.ReturnType And A.ChallanRowNo = B.SrNo" & " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.UpdationMode Not IN ('Delete') " & " And A.ReturnType = '" & IIf(blnRevisedFlag, "Revised", "Original") & "'" & " And PartyName = '" & Replace(strNewPartyName, "'", "''") & "'" & " Group By A.ChallanRowNo ,  B.BankBranchCode, B.DateOfChallan , B.ChallanNo"
+                strQuery = "Select A.ChallanRowNo ,  B.BankBranchCode, B.DateOfChallan , B.ChallanNo, sum(A.TotalTaxDeposited) as TotalTaxDeposited  From " & strTCSTable & " A" & " Left Join " & " (Select AssesseeNo, ReturnType, BankBranchCode, SrNo, DateOfChallan, ChallanNo From " & strChallanTable & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnRevisedFlag, "Revised", "Original") & "'  And (Upper(Left(ModeOfDeposit,1)) = 'C' or ModeOfDeposit IS NULL or Upper(ModeOfDeposit) = '' ) )" & " B on A.AssesseeNo = B.AssesseeNo  and A.ReturnType = B.ReturnType And A.ChallanRowNo = B.SrNo" & " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.UpdationMode Not IN ('Delete') " & " And A.ReturnType = '" & IIf(blnRevisedFlag, "Revised", "Original") & "'" & " And PartyName = '" & Replace(strNewPartyName, "'", "''") & "'" & " AND PartyPAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID')" & " Group By A.ChallanRowNo ,  B.BankBranchCode, B.DateOfChallan , B.ChallanNo"
 
                 If blnIsMySql = False Then
 
