@@ -122,6 +122,7 @@ Partial Public Class frmForm133_27D
                 DeducteeName = Trim(IIf(IsDBNull(oRow("PartyName")) = True, "", oRow("PartyName")))
                 DeducteePAN = Trim(IIf(IsDBNull(oRow("PartyPAN")) = True, "", oRow("PartyPAN")))
 
+                If OldPan = DeducteePAN Then Continue For
                 If OldPan <> DeducteePAN Then
                     CertID = CertID + 1
                     If SrNo = 1 Then
@@ -492,9 +493,9 @@ Partial Public Class frmForm133_27D
                             AnnexureI.Item("CertificateID") = CertID
 
                             AnnexureI.Item("TotalTaxDeposited") = Val(IIf(IsDBNull(oRs3.Item("TotalTaxDeposited")) = True, 0, oRs3.Item("TotalTaxDeposited")))
-                            AnnexureI.Item("BankBranchCode") = IIf(IsDBNull(oRs3.Item("BSRCode")) = True, "", oRs3.Item("BSRCode"))
+                            AnnexureI.Item("ReceiptNoOf24G") = IIf(IsDBNull(oRs3.Item("BSRCode")) = True, "", oRs3.Item("BSRCode"))
                             AnnexureI.Item("DateOfDeposit") = IIf(IsDBNull(oRs3.Item("DateOfDeposit")) = True, "", oRs3.Item("DateOfDeposit"))
-                            AnnexureI.Item("ChallanSerialNo") = IIf(IsDBNull(oRs3.Item("ChallanNo")) = True, "", oRs3.Item("ChallanNo"))
+                            AnnexureI.Item("DDOSequenceNo") = IIf(IsDBNull(oRs3.Item("ChallanNo")) = True, "", oRs3.Item("ChallanNo"))
 
                             DTAnnexureI.Rows.Add(AnnexureI)
                         End If
@@ -513,9 +514,9 @@ Partial Public Class frmForm133_27D
                             AnnexureI.Item("CertificateID") = CertID
 
                             AnnexureI.Item("TotalTaxDeposited") = Val(IIf(IsDBNull(oRs3.Item("TotalTaxDeposited")) = True, 0, oRs3.Item("TotalTaxDeposited")))
-                            AnnexureI.Item("BankBranchCode") = IIf(IsDBNull(oRs3.Item("BSRCode")) = True, "", oRs3.Item("BSRCode"))
+                            AnnexureI.Item("ReceiptNoOf24G") = IIf(IsDBNull(oRs3.Item("BSRCode")) = True, "", oRs3.Item("BSRCode"))
                             AnnexureI.Item("DateOfDeposit") = IIf(IsDBNull(oRs3.Item("DateOfDeposit")) = True, "", oRs3.Item("DateOfDeposit"))
-                            AnnexureI.Item("ChallanSerialNo") = IIf(IsDBNull(oRs3.Item("ChallanNo")) = True, "", oRs3.Item("ChallanNo"))
+                            AnnexureI.Item("DDOSequenceNo") = IIf(IsDBNull(oRs3.Item("ChallanNo")) = True, "", oRs3.Item("ChallanNo"))
 
                             DTAnnexureI.Rows.Add(AnnexureI)
                         End If
