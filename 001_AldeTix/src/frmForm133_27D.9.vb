@@ -408,7 +408,7 @@ ErrPart:
         On Error Resume Next
         Dim fileName As String
         Dim dlg = New FolderBrowserDialog()
-        dlg.ShowDialog()
+        If dlg.ShowDialog() <> DialogResult.OK Then Exit Sub
         fileName = dlg.SelectedPath
         txtPath.Text = fileName
     End Sub
