@@ -1714,7 +1714,7 @@ Partial Class frmForm133_27D
         DateTimeCellType4.DateTimeFormat = FarPoint.Win.Spread.CellType.DateTimeFormat.UserDefined
         DateTimeCellType4.TimeDefault = New Date(2014, 8, 27, 15, 20, 6, 0)
         DateTimeCellType4.UserDefinedFormat = "dd/MM/yyyy"
-        Me.sprAnnexureI_Sheet1.Columns.Get(4).CellType = DateTimeCellType4
+        Me.sprAnnexureI_Sheet1.Columns.Get(3).CellType = DateTimeCellType4
         Me.sprAnnexureI_Sheet1.Columns.Get(4).Label = "Status of Matching with Form No. 137"
         Me.sprAnnexureI_Sheet1.Columns.Get(4).Width = 194.0!
         Me.sprAnnexureI_Sheet1.DataAutoCellTypes = False
