@@ -208,11 +208,13 @@ ErrHandler:
                     If FVUFields(2) <> "F137" Then
                         MsgBox("Not FORM 137 File. Could not load.", MsgBoxStyle.Information)
                         blnImportFile = False
+                        objReader.Close()
                         Exit Sub
                     End If
                     If FVUFields(4) <> "O" Then
                         MsgBox("Not Original Return FVU File. Please select Original Return FVU file .", MsgBoxStyle.Information)
                         blnImportFile = False
+                        objReader.Close()
                         Exit Sub
                     End If
 
@@ -224,6 +226,7 @@ ErrHandler:
                     ' also rejected.
                     If Val(Strings.Left(FVUFields(19), 4)) & "-" & (Val(Strings.Left(FVUFields(19), 4)) + 1) < "2013-2014" Then
                         MsgBox("File you are  importing  is of F.Y. " & Val(Strings.Left(FVUFields(19), 4)) & "-" & (Val(Strings.Left(FVUFields(19), 4)) + 1) & ". This FY not supported in this version. Use Old  Version of TaxPro e-TDS for the same.", MsgBoxStyle.Information)
+                        objReader.Close()
                         Exit Sub
                     End If
                     If cboReturnType.Text = "Original" Then
@@ -264,6 +267,7 @@ ErrHandler:
 ' as well.
 ErrorHandler:
         blnImportFile = False
+        If objReader IsNot Nothing Then objReader.Close()
         Exit Sub
 NoErrHandler:
         MsgBox("frmForm137_24G - btnImportTextFile" & vbCrLf & Err.Description, MsgBoxStyle.Information)
