@@ -50,7 +50,7 @@ Partial Public Class frmForm137_24G
             If sprDDODetailsRevised_Sheet1.Cells(e.Row, 1).Text = "Add" Then
                 ' A new "Add" row takes the number in column 0 of the row above plus one. Val
                 ' turns an empty or non-numeric cell into 0, so a blank row above gives 1.
-                Dim x As Long = Val(sprDDODetailsRevised_Sheet1.Cells(e.Row - 1, 0).Value)
+                Dim x As Long = If(e.Row > 0, Val(sprDDODetailsRevised_Sheet1.Cells(e.Row - 1, 0).Value), 0)
                 sprDDODetailsRevised_Sheet1.Cells(e.Row, 0).Value = x + 1
             End If
         End If
@@ -335,7 +335,7 @@ L1:     MsgBox("frmForm137_24G - DeleteRowToolStripMenuItem_Click :" & vbCrLf & 
                     sprDDODetails_Sheet1.Cells(i, 16).Text = "N"
                     If strMsg = "" And sprDDODetails_Sheet1.Cells(i, 4).Text <> "TANAPPLIED" And sprDDODetails_Sheet1.Cells(i, 4).Text <> "TANINVALID" And sprDDODetails_Sheet1.Cells(i, 4).Text <> "TANNOTAVBL" Then
                         strMsg = sprDDODetails_Sheet1.Cells(i, 4).Text
-                    Else
+                    ElseIf sprDDODetails_Sheet1.Cells(i, 4).Text <> "TANAPPLIED" And sprDDODetails_Sheet1.Cells(i, 4).Text <> "TANINVALID" And sprDDODetails_Sheet1.Cells(i, 4).Text <> "TANNOTAVBL" Then
                         strMsg = strMsg & ", " & sprDDODetails_Sheet1.Cells(i, 4).Text
                     End If
                 Else
@@ -347,7 +347,7 @@ L1:     MsgBox("frmForm137_24G - DeleteRowToolStripMenuItem_Click :" & vbCrLf & 
                         sprDDODetails_Sheet1.Cells(i, 16).Text = "N"
                         If strMsg = "" And sprDDODetails_Sheet1.Cells(i, 4).Text <> "TANAPPLIED" And sprDDODetails_Sheet1.Cells(i, 4).Text <> "TANINVALID" And sprDDODetails_Sheet1.Cells(i, 4).Text <> "TANNOTAVBL" Then
                             strMsg = sprDDODetails_Sheet1.Cells(i, 4).Text
-                        Else
+                        ElseIf sprDDODetails_Sheet1.Cells(i, 4).Text <> "TANAPPLIED" And sprDDODetails_Sheet1.Cells(i, 4).Text <> "TANINVALID" And sprDDODetails_Sheet1.Cells(i, 4).Text <> "TANNOTAVBL" Then
                             strMsg = strMsg & ", " & sprDDODetails_Sheet1.Cells(i, 4).Text
                         End If
                     Else
@@ -371,7 +371,7 @@ L1:     MsgBox("frmForm137_24G - DeleteRowToolStripMenuItem_Click :" & vbCrLf & 
                     sprDDODetailsRevised_Sheet1.Cells(i, 26).BackColor = Color.LightPink
                     If strMsg = "" And sprDDODetailsRevised_Sheet1.Cells(i, 3).Text <> "TANAPPLIED" And sprDDODetailsRevised_Sheet1.Cells(i, 3).Text <> "TANINVALID" And sprDDODetailsRevised_Sheet1.Cells(i, 3).Text <> "TANNOTAVBL" Then
                         strMsg = sprDDODetailsRevised_Sheet1.Cells(i, 3).Text
-                    Else
+                    ElseIf sprDDODetailsRevised_Sheet1.Cells(i, 3).Text <> "TANAPPLIED" And sprDDODetailsRevised_Sheet1.Cells(i, 3).Text <> "TANINVALID" And sprDDODetailsRevised_Sheet1.Cells(i, 3).Text <> "TANNOTAVBL" Then
                         strMsg = strMsg & ", " & sprDDODetailsRevised_Sheet1.Cells(i, 3).Text
                     End If
                 Else
@@ -381,7 +381,7 @@ L1:     MsgBox("frmForm137_24G - DeleteRowToolStripMenuItem_Click :" & vbCrLf & 
                         sprDDODetailsRevised_Sheet1.Cells(i, 26).BackColor = Color.LightPink
                         If strMsg = "" And sprDDODetailsRevised_Sheet1.Cells(i, 3).Text <> "TANAPPLIED" And sprDDODetailsRevised_Sheet1.Cells(i, 3).Text <> "TANINVALID" And sprDDODetailsRevised_Sheet1.Cells(i, 3).Text <> "TANNOTAVBL" Then
                             strMsg = sprDDODetailsRevised_Sheet1.Cells(i, 3).Text
-                        Else
+                        ElseIf sprDDODetailsRevised_Sheet1.Cells(i, 3).Text <> "TANAPPLIED" And sprDDODetailsRevised_Sheet1.Cells(i, 3).Text <> "TANINVALID" And sprDDODetailsRevised_Sheet1.Cells(i, 3).Text <> "TANNOTAVBL" Then
                             strMsg = strMsg & ", " & sprDDODetailsRevised_Sheet1.Cells(i, 3).Text
                         End If
                     Else
