@@ -30,7 +30,9 @@ Partial Public Class frmForm137_24G
                 ' being appended to an existing group.
                 strSql = "Alter Table [" & TabName & "] Add msktxtAOTAN [nvarchar](max) NULL,msktxtSplTAN [nvarchar](max) NULL,txtAGCode [nvarchar](max) NULL"
                 RunSqlResumeNext(strSql)
-                strSql = "Alter Table [" & TabName & "] Add PRFName [nvarchar](max) NULL,PRMName [nvarchar](max) NULL,CboAOCountry [nvarchar](max) NULL,CboPRCountry [nvarchar](max) NULL"
+                strSql = "Alter Table [" & TabName & "] Add PRFName [nvarchar](max) NULL,PRMName [nvarchar](max) NULL"
+                RunSqlResumeNext(strSql)
+                strSql = "Alter Table [" & TabName & "] Add CboAOCountry [nvarchar](max) NULL,CboPRCountry [nvarchar](max) NULL"
                 RunSqlResumeNext(strSql)
             Else
                 dr.Close()
@@ -175,7 +177,9 @@ Partial Public Class frmForm137_24G
                 ' failure is skipped.
                 strSql = "ALTER TABLE `" & TabName & "` ADD COLUMN `msktxtAOTAN` nvarchar(50) NULL, ADD COLUMN `msktxtSplTAN` nvarchar(50) NULL, ADD COLUMN `txtAGCode` nvarchar(50) NULL"
                 RunSqlResumeNext(strSql)
-                strSql = "ALTER TABLE `" & TabName & "` ADD COLUMN `PRFName` nvarchar(350) NULL, ADD COLUMN `PRMName` nvarchar(350) NULL, ADD COLUMN `CboAOCountry` nvarchar(350) NULL, ADD COLUMN `CboPRCountry` nvarchar(350) NULL"
+                strSql = "ALTER TABLE `" & TabName & "` ADD COLUMN `PRFName` nvarchar(350) NULL, ADD COLUMN `PRMName` nvarchar(350) NULL"
+                RunSqlResumeNext(strSql)
+                strSql = "ALTER TABLE `" & TabName & "` ADD COLUMN `CboAOCountry` nvarchar(350) NULL, ADD COLUMN `CboPRCountry` nvarchar(350) NULL"
                 RunSqlResumeNext(strSql)
             Else
                 GoTo L0
