@@ -155,14 +155,11 @@ Err_Renamed:
         Dim MDB As Boolean = False
         Dim dr As DataRow
         If cboReturnType.SelectedIndex = 0 Then
-            ' The delete runs before the select so that the select returns the table layout with
-            ' no rows for this assessee, year and month. Every grid row then goes in as a new row,
-            ' replacing what was saved rather than merging with it.
-            Str = "Delete From TDS_Form137_24GDetails Where AssesseeNo=" & Val(lblAssesseeNo.Text) & " and FY='" & Replace(lblFY.Text, "'", "''") & "' and MonthName='" & Replace(cboMonth.Text, "'", "''") & "'"
-            Connect.RunSql(Str)
-
+            ' The select gives the table layout, and Clone keeps it with no rows for this assessee,
+            ' year and month. The saved rows are deleted only after every grid row is built, and
+            ' each grid row then goes in as a new row, replacing what was saved rather than merging.
             Str = "Select * From TDS_Form137_24GDetails Where AssesseeNo=" & Val(lblAssesseeNo.Text) & " and FY='" & Replace(lblFY.Text, "'", "''") & "' and MonthName='" & Replace(cboMonth.Text, "'", "''") & "'"
-            Dim dtDetail As DataTable = Connect.GetTable(Str)
+            Dim dtDetail As DataTable = Connect.GetTable(Str).Clone()
             ' Rows are read from index 0 up to NonEmptyRowCount - 1. A blank row sitting between
             ' filled rows is still saved, with empty text and zero amounts.
             For RecCtr = 0 To sprDDODetails_Sheet1.NonEmptyRowCount - 1
@@ -187,14 +184,15 @@ Err_Renamed:
                 End If
                 dtDetail.Rows.Add(dr)
             Next
-            ' By this point Str holds the select query, not the delete, so the added rows are
-            ' written against the same table and filter they were read from.
+            Connect.RunSql("Delete From TDS_Form137_24GDetails Where AssesseeNo=" & Val(lblAssesseeNo.Text) & " and FY='" & Replace(lblFY.Text, "'", "''") & "' and MonthName='" & Replace(cboMonth.Text, "'", "''") & "'")
+            ' Str holds the select query, so the added rows are written against the same table
+            ' and filter they were read from.
             Connect.UpdateDataSet(Str, dtDetail)
         End If
 
 Err_Label:
         Exit Sub
-' A failure after the delete exits here without saving the remaining rows.
+' A failure while the rows are built exits here before the delete, so the saved rows stay.
 Err_Renamed:
         MsgBox("Error at frmForm137_24G : SaveForm24GDetails " & vbCrLf & Err.Description, MsgBoxStyle.Information)
         Resume Err_Label
