@@ -18,8 +18,8 @@ Partial Public Class frmForm137_24G
     ''' does nothing unless the return type is revised (index 1).
     ''' </summary>
     Private Sub SaveForm24GRevised()
-        ' On any error a message is shown and the routine exits. Steps already run stay done, so
-        ' the delete may have run without the insert.
+        ' On any error a message is shown and the routine exits. An error while the rows are
+        ' built comes before the delete, so the saved rows stay.
         On Error GoTo err_Renamed
 
         Dim strSQL As String
@@ -29,15 +29,10 @@ Partial Public Class frmForm137_24G
 
         ' Index 1 of cboReturnType is the revised return.
         If cboReturnType.SelectedIndex = 1 Then 'Revised Return
-            ' The delete must run before the select below. The select then returns an empty table
-            ' that carries only the schema, so the update inserts only the grid rows and leaves no
-            ' duplicates.
-            strSQL = "Delete From TDS_Form137_24GRevised Where AssesseeNo=" & Val(lblAssesseeNo.Text) & " and FY='" & lblFY.Text.Replace("'", "''") & "' and MonthName='" & cboMonth.Text.Replace("'", "''") & "'"
-            Connect.RunSql(strSQL)
-
             strSQL = "Select * From TDS_Form137_24GRevised Where AssesseeNo=" & Val(lblAssesseeNo.Text) & " and FY='" & lblFY.Text.Replace("'", "''") & "' and MonthName='" & cboMonth.Text.Replace("'", "''") & "'"
-            ' This table is only a template for new rows. After the delete it holds no records.
-            Dim dtblRevisedForm As DataTable = Connect.GetTable(strSQL)
+            ' This table is only a template for new rows: Clone keeps the schema with no records,
+            ' so the update inserts only the grid rows and leaves no duplicates.
+            Dim dtblRevisedForm As DataTable = Connect.GetTable(strSQL).Clone()
 
             Dim r As Integer
             ' Row indexes follow NonEmptyRowCount, so rows past the last one holding data are not
@@ -56,8 +51,21 @@ Partial Public Class frmForm137_24G
                 rowForm24G("LastTANOFDDO") = sprDDODetailsRevised_Sheet1.Cells(r, 2).Text
                 rowForm24G("TANOFDDO") = sprDDODetailsRevised_Sheet1.Cells(r, 3).Text
                 rowForm24G("NameOfDDO") = sprDDODetailsRevised_Sheet1.Cells(r, 4).Text
+                rowForm24G("LastDDORegNo") = sprDDODetailsRevised_Sheet1.Cells(r, 5).Text
+                rowForm24G("DDORegNo") = sprDDODetailsRevised_Sheet1.Cells(r, 6).Text
+                rowForm24G("LastDDOCode") = sprDDODetailsRevised_Sheet1.Cells(r, 7).Text
+                rowForm24G("DDOCode") = sprDDODetailsRevised_Sheet1.Cells(r, 8).Text
                 rowForm24G("LastNatureOfDeduction") = sprDDODetailsRevised_Sheet1.Cells(r, 9).Text
                 rowForm24G("NatureOfDeduction") = sprDDODetailsRevised_Sheet1.Cells(r, 10).Text
+                rowForm24G("DDOMapping") = sprDDODetailsRevised_Sheet1.Cells(r, 11).Text
+                rowForm24G("Address1") = sprDDODetailsRevised_Sheet1.Cells(r, 12).Text
+                rowForm24G("Address2") = sprDDODetailsRevised_Sheet1.Cells(r, 13).Text
+                rowForm24G("Address3") = sprDDODetailsRevised_Sheet1.Cells(r, 14).Text
+                rowForm24G("Address4") = sprDDODetailsRevised_Sheet1.Cells(r, 15).Text
+                rowForm24G("City") = sprDDODetailsRevised_Sheet1.Cells(r, 16).Text
+                rowForm24G("DDOState") = sprDDODetailsRevised_Sheet1.Cells(r, 17).Text
+                rowForm24G("PinCode") = sprDDODetailsRevised_Sheet1.Cells(r, 18).Text
+                rowForm24G("Email") = sprDDODetailsRevised_Sheet1.Cells(r, 19).Text
                 rowForm24G("LastTaxDeducted") = Val(sprDDODetailsRevised_Sheet1.Cells(r, 20).Value)
                 rowForm24G("TaxDeducted") = Val(sprDDODetailsRevised_Sheet1.Cells(r, 21).Value)
                 rowForm24G("TaxDeductedChange") = Val(sprDDODetailsRevised_Sheet1.Cells(r, 22).Value)
@@ -71,6 +79,8 @@ Partial Public Class frmForm137_24G
                 End If
                 dtblRevisedForm.Rows.Add(rowForm24G)
             Next
+            ' The saved rows are deleted only after every grid row is built.
+            Connect.RunSql("Delete From TDS_Form137_24GRevised Where AssesseeNo=" & Val(lblAssesseeNo.Text) & " and FY='" & lblFY.Text.Replace("'", "''") & "' and MonthName='" & cboMonth.Text.Replace("'", "''") & "'")
 
             ' strSQL still holds the select, which gives the update the table and filter for the
             ' new rows.
@@ -100,6 +110,10 @@ err_Renamed:
 
         ' Cleared first, so a return type other than original leaves the grid empty.
         sprDDODetails_Sheet1.ClearRange(0, 0, sprDDODetails_Sheet1.RowCount, sprDDODetails_Sheet1.ColumnCount, True)
+        For r = 0 To sprDDODetails_Sheet1.RowCount - 1
+            sprDDODetails_Sheet1.Cells(r, 4).BackColor = Color.Empty
+            sprDDODetails_Sheet1.Cells(r, 16).BackColor = Color.Empty
+        Next
 
         If cboReturnType.SelectedIndex = 0 Then '=' Original'
             ' Single quotes are doubled so the text can sit in a SQL literal. For example O'Neil
@@ -161,6 +175,10 @@ err_Renamed:
         Dim dtblFILISTRevised As DataTable
         ' Cleared before the branch, so a return type other than revised shows an empty grid.
         sprDDODetailsRevised_Sheet1.ClearRange(0, 0, sprDDODetailsRevised_Sheet1.RowCount, sprDDODetailsRevised_Sheet1.ColumnCount, True)
+        For r = 0 To sprDDODetailsRevised_Sheet1.RowCount - 1
+            sprDDODetailsRevised_Sheet1.Cells(r, 3).BackColor = Color.Empty
+            sprDDODetailsRevised_Sheet1.Cells(r, 26).BackColor = Color.Empty
+        Next
 
         If cboReturnType.SelectedIndex = 1 Then '1 = revised return
             strSQL = "Select * From TDS_Form137_24GRevised Where AssesseeNo=" & Val(lblAssesseeNo.Text) & " and FY='" & lblFY.Text.Replace("'", "''") & "'" & " And MonthName='" & cboMonth.Text.Replace("'", "''") & "' Order By SrNo"
