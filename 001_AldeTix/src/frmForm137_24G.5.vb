@@ -28,7 +28,7 @@ Partial Public Class frmForm137_24G
 
             ' A stored UTTARANCHAL is shown as UTTARAKHAND, any other non-empty state is set as
             ' text, and an empty one clears the selection.
-            If rsTmp.Rows(0)("PRState") <> "" Then
+            If rsTmp.Rows(0)("PRState").ToString <> "" Then
                 If rsTmp.Rows(0)("PRState").ToString = "UTTARANCHAL" Then
                     cboPRState.Text = "UTTARAKHAND"
                 Else
