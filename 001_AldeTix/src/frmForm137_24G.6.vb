@@ -482,8 +482,8 @@ Err_Handler:
         strline = strline & "^"
         strline = strline & "^"
         strline = strline & "^"
-        If CboPRCountry.Text <> "" Then
-            strline = strline & TaxPro_TDS.EncodeCountryName(CboPRCountry.Text) & "^"
+        If CboAOCountry.Text <> "" Then
+            strline = strline & TaxPro_TDS.EncodeCountryName(CboAOCountry.Text) & "^"
         Else
             strline = strline & "113^"
         End If
