@@ -139,7 +139,7 @@ Partial Public Class frmForm137_24G
         ' F2 starts editing the active cell, as in a spreadsheet.
         b.Put(New Keystroke(Keys.F2, Keys.None), FarPoint.Win.Spread.SpreadActions.StartEditing)
 
-        b = sprDDODetailsRevised.GetInputMap(InputMapMode.WhenAncestorOfFocused)
+        b = sprDDODetailsRevised.GetInputMap(InputMapMode.WhenFocused)
         b.Put(New Keystroke(Keys.F2, Keys.None), FarPoint.Win.Spread.SpreadActions.StartEditing)
 
         ' Widths follow the MDI parent at load time. For example, a parent width of 1200 gives a
