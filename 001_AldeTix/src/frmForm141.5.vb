@@ -39,6 +39,8 @@ Partial Public Class frmForm141
                 strSQL = "Select * From `Form 26QB Details` Where AssesseeNo = " & lnAssesseeNo.ToString & " And FY ='" & Replace(lblFY.Text, "'", "''") & "' And ForMonth='" & Replace(Trim(cboChallanList.Text.Split("|")(0)), "'", "''") & "'" & " And TransfereePAN='" & Replace(Trim(cboChallanList.Text.Split("|")(1)), "'", "''") & "'" & " And TransferorPAN='" & Replace(Trim(cboChallanList.Text.Split("|")(2)), "'", "''") & "'"
 
             End If
+        Else
+            Exit Sub
         End If
         dtGrid = Connect.GetTable(strSQL)
         If dtGrid.Rows.Count > 0 Then
