@@ -45,6 +45,7 @@ Partial Public Class frmForm141
 L0:
         Exit Sub
 L1:
+        btnSave.Enabled = True
         MsgBox("Error at frmForm141: btnSave_Click " & vbNewLine & Err.Description, MsgBoxStyle.Information)
         Resume L0
     End Sub
@@ -377,7 +378,7 @@ L0:
         wdTempMessage.PerformsendKeysByName("value_entered_user", txtTotalAmtPaid.Text)
         Threading.Thread.Sleep(500)
 
-        wdTempMessage.PerformsendKeysByName("TDS_rate ", txtTDSPer.Text)
+        wdTempMessage.PerformsendKeysByName("TDS_rate", txtTDSPer.Text)
         Threading.Thread.Sleep(500)
         wdTempMessage.PerformsendKeysByName("TDS_amt", txtTDS.Text)
         Threading.Thread.Sleep(500)
