@@ -54,6 +54,7 @@ Partial Public Class frmForm141
         Dim lnInterestRowNo As Integer = 0
 
         Dim lnCalculateInterest As String
+        sprInterest_Sheet1.ClearRange(0, 0, sprInterest_Sheet1.Rows.Count, sprInterest_Sheet1.Columns.Count, True)
         For lnRowIndex = 0 To sprPaymentDetails_Sheet1.NonEmptyRowCount - 1
             lnCalculateInterest = "Y"
             lnUnderLimitDays = 0
@@ -142,7 +143,7 @@ ErrorHandler:
             Exit Sub
         End If
         lnFileName = fdlg.FileName
-        Dim objReader As StreamReader
+        Dim objReader As StreamReader = Nothing
         objReader = File.OpenText(fdlg.FileName)
         Dim SingleLine As String
         ' The file is already open at this point, so answering No must close the reader before
@@ -168,7 +169,7 @@ ErrorHandler:
                 Call RunSql(lnSqlStr)
             End If
             If SingleLine <> "" And lnLineCount >= 2 Then
-                If lnLineCount = 2 Then
+                If rstData.Columns.Count = 0 Then
                     ' Loads the now-empty set to get its columns. lnSqlStr keeps this select, and
                     ' it is passed to UpdateDataSet along with the new rows.
                     lnSqlStr = "Select * From TDS_Form26QBDetails Where AssesseeNo = " & lnAssesseeNo.ToString & " And FY ='" & Replace(lblFY.Text, "'", "''") & "' And ForMonth='" & Replace(cboMonth.Text, "'", "''") & "' "
@@ -224,6 +225,7 @@ RoundUp:
         Exit Sub
 ErrHandler:
         Call MsgBox("frmForm141 - btnImportTabDelimitedFile_Click" & vbCrLf & Err.Description, vbInformation)
+        If objReader IsNot Nothing Then objReader.Close()
         Resume RoundUp
     End Sub
 
@@ -372,6 +374,7 @@ ErrHandler:
             strWebbrowser = "Chrome"
         End If
         driZen = New DriverForAutomation(strWebbrowser)
+        Try
         driZen.Navigate("https://onlineservices.tin.egov-nsdl.com/etaxnew/tdsnontds.jsp")
         ' Polls with DoEvents so the form stays responsive. An empty Url ends the method here,
         ' leaving the rest of the page unfilled.
@@ -456,7 +459,7 @@ ErrHandler:
         driZen.PerformXPathSendKey("//*[@id='p_Add_Line1']", txtPropertyFlat.Text)
         driZen.PerformXPathSendKey("//*[@id='div_p_Add_Line3_error']/div/input", txtPropertyRoad.Text)
         driZen.PerformXPathSendKey("//*[@id='div_p_Add_Line5_error']/div/input", txtPropertyCity.Text)
-        driZen.PerformXPathSendKey("//*[@id='div_p_Add_State_error']/div/select", cboPropertyState.Text)
+        driZen.PerformDropdownselectByTextByXPath("//*[@id='div_p_Add_State_error']/div/select", cboPropertyState.Text)
         driZen.PerformXPathSendKey("//*[@id='div_p_Add_PIN_error']/div/input", txtPropertyPIN.Text)
         If IsDate(txtAgreementDate.Text) = True Then
             Dim lnDay As Int16
@@ -536,6 +539,8 @@ ErrHandler:
         driZen.PerformXPathSendKey("//*[@id='div_interest_error']/div/input", txtInterest.Text)
         driZen.PerformXPathSendKey("//*[@id='div_fee_error']/div/input", txtFee.Text)
 
+        Finally
         driZen.DisposeForDriver(strWebbrowser)
+        End Try
     End Sub
 End Class
