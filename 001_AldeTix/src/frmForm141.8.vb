@@ -100,7 +100,7 @@ Partial Public Class frmForm141
         Threading.Thread.Sleep(400)
         objApp.ClickByXpath("/html/body/app-root/div[1]/div[4]/app-dashboard/app-qb26/aw-wizard/div/aw-wizard-step[2]/app-add-entity-details/div/div[4]/div/mat-card/div/form/div[2]/div/mat-card/div/div[10]/div[1]/div[2]/ngx-intl-tel-input/div/input")
         Threading.Thread.Sleep(400)
-        objApp.PerformsendKeysById("//*[@id='phone']", txtTransferorMobileNo.Text)
+        objApp.PerformsendKeysById("phone", txtTransferorMobileNo.Text)
         Threading.Thread.Sleep(400)
 
         objApp.PerformXPathSendKey("//*[@id='mat-input-15']", txtTransferorEmail.Text)
@@ -187,7 +187,7 @@ Partial Public Class frmForm141
         Threading.Thread.Sleep(200)
         objApp.PerformXPathSendKey("//*[@id='mat-input-27']", txtInterest.Text)
         Threading.Thread.Sleep(200)
-        objApp.PerformsendKeysById("//*[@id='mat-input-28']", txtFee.Text)
+        objApp.PerformsendKeysById("mat-input-28", txtFee.Text)
         Threading.Thread.Sleep(200)
         objApp.ClickByXpath("//*[@id='maincontentid']/app-dashboard/app-qb26/aw-wizard/div/aw-wizard-step[3]/app-add-property-transfered-details/div/div[5]/div[2]/div/button[2]")
     End Sub
