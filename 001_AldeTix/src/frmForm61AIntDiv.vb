@@ -113,9 +113,10 @@ Public Class frmForm61AIntDiv
                 If Val(sprSFT015_Sheet1.Cells(intRow, 0).Value) = 0 Then
                     rsRst.Rows.Add(newRow)
                 End If
-                ' Each changed row is written as soon as it is filled. An error jumps to the
-                ' handler, so rows before it stay saved and the grid is not reloaded.
+                ' Each changed row is written as soon as it is filled and its flag is cleared. An
+                ' error jumps to the handler, so rows before it stay saved and the grid is not reloaded.
                 Connect.UpdateDataSet(SqlString, rsRst)
+                sprSFT015_Sheet1.Cells(intRow, 0).Tag = ""
             End If
         Next
         Application.DoEvents()
@@ -203,6 +204,7 @@ Error_Handler:
                 End If
 
                 Connect.UpdateDataSet(SqlString, rsRst)
+                sprSFT016_Sheet1.Cells(intRow, 0).Tag = ""
             End If
         Next
 
@@ -606,9 +608,9 @@ Error_Handler:
                         WriteErrorFile(intRow, "Part-E Dividend Details: PAN of the person / Entity upto 10 character only in Row No. " & (x + 1).ToString)
                         intRow = intRow + 1
                     End If
-                    ' The dividend check allows up to 15 characters for Aadhaar. The interest
-                    ' check below requires exactly 12.
-                    If Len(sprSFT015_Sheet1.Cells(x, 4).Text) > 15 And sprSFT015_Sheet1.Cells(x, 4).Text <> "" Then
+                    ' Aadhaar may be empty. If it is given, it must be exactly 12 characters, as in
+                    ' the interest check below.
+                    If Len(sprSFT015_Sheet1.Cells(x, 4).Text) <> 12 And sprSFT015_Sheet1.Cells(x, 4).Text <> "" Then
                         WriteErrorFile(intRow, "Part-E Dividend Details: Enter 12 digit Aadhar number in Row No. " & (x + 1).ToString)
                         intRow = intRow + 1
                     End If
@@ -727,7 +729,7 @@ Error_Handler:
     End Sub
     Private Sub mnuAddRow_Click(sender As Object, e As EventArgs) Handles mnuAddRow.Click
         ' Rows are added at the end. Zero or a negative number adds none.
-        Dim strRowCount As Integer = InputBox("How many Rows you want to Insert? (Number of Rows Inserted will be insertered at last)")
+        Dim strRowCount As Integer = Val(InputBox("How many Rows you want to Insert? (Number of Rows Inserted will be insertered at last)"))
         If strRowCount > 0 Then
             Select Case strAnnexureApplicable
                 Case "E"
@@ -744,10 +746,11 @@ Error_Handler:
         ' Rows are given as a 1-based inclusive range. "3 - 5" gives start 3 and count 3, and
         ' removes sheet rows 2 to 4.
         strLineArraytmp = Split(InputBox("Please Provide the Proper range of Rows seperated by dash is to be Deleted, Ex.1 - 5 "), "-")
-        intStart = strLineArraytmp(0)
+        If UBound(strLineArraytmp) < 1 Then Exit Sub
+        intStart = Val(strLineArraytmp(0))
         Dim intCount As Integer
 
-        intCount = CInt(strLineArraytmp(1))
+        intCount = CInt(Val(strLineArraytmp(1)))
         intCount = intCount - intStart + 1
 
         If intCount < 0 Then
@@ -796,11 +799,11 @@ Error_Handler:
         Select Case strAnnexureApplicable
             Case "E"
                 Dim strTableName As String = "AIR_Form61A_PartE_DividendDetails_" & Replace(lblFY.Text, "-", "_")
-                ' Yes removes all of this assessee's rows for the year before importing. No
-                ' appends the file to the existing rows.
+                ' Yes removes all of this assessee's rows for the year once the whole file has
+                ' been read. No appends the file to the existing rows.
+                Dim blnDeleteExisting As Boolean = False
                 If MsgBox("Do you want to Import New records and delete existing records?", MsgBoxStyle.YesNo + MsgBoxStyle.Information, "TaxPro e-TDS") = vbYes Then
-                    strSql = "Delete from " & strTableName & " Where AssesseeNo =" & intForm61AId.ToString & ""
-                    Call Connect.RunSql(strSql)
+                    blnDeleteExisting = True
                 End If
                 strSql = "Select * From " & strTableName & " Where AssesseeNo =" & -1
 
@@ -850,17 +853,20 @@ Error_Handler:
                     lngCounter = lngCounter + 1
                 End While
                 ' Nothing from the file is stored until the whole file has been read. An error on
-                ' any line goes to the handler with none of the file's rows saved, but a delete
-                ' chosen above has already run.
+                ' any line goes to the handler with none of the file's rows saved and no existing
+                ' rows deleted.
+                If blnDeleteExisting = True Then
+                    Call Connect.RunSql("Delete from " & strTableName & " Where AssesseeNo =" & intForm61AId.ToString & "")
+                End If
                 Connect.UpdateDataSet(strSql, Rs)
                 lblStatus.Text = "Please wait loading updated records.."
                 lblStatus.Text = "Form 61A- Tab Delimited File Imported Successfully"
                 LoadPartEDividendDetails()
             Case "F"
                 Dim strTableName As String = "AIR_Form61A_PartF_InterestDetails_" & Replace(lblFY.Text, "-", "_")
+                Dim blnDeleteExisting As Boolean = False
                 If MsgBox("Do you want to Import New records and delete existing records?", MsgBoxStyle.YesNo + MsgBoxStyle.Information, "TaxPro e-TDS") = vbYes Then
-                    strSql = "Delete from " & strTableName & " Where AssesseeNo =" & intForm61AId.ToString & ""
-                    Call Connect.RunSql(strSql)
+                    blnDeleteExisting = True
                 End If
                 strSql = "Select * From " & strTableName & " Where AssesseeNo =" & -1
                 Dim Rs As DataTable
@@ -900,6 +906,9 @@ Error_Handler:
                     End If
                     lngCounter = lngCounter + 1
                 End While
+                If blnDeleteExisting = True Then
+                    Call Connect.RunSql("Delete from " & strTableName & " Where AssesseeNo =" & intForm61AId.ToString & "")
+                End If
                 Connect.UpdateDataSet(strSql, Rs)
                 lblStatus.Text = "Please wait loading updated records.."
                 lblStatus.Text = "Form 61A- Tab Delimited File Imported Successfully"
@@ -908,6 +917,7 @@ Error_Handler:
 
 
 Error_Handler_Exit:
+        If file IsNot Nothing Then file.Close()
         Exit Sub
 Error_Handler:
         MsgBox("Form12BABulk - ImportForm12BATabDelimitedFile" & vbCrLf & Err.Description, vbInformation)
@@ -920,9 +930,8 @@ Error_Handler:
         sprSFT015_Sheet1.Cells(e.Row, 0).Tag = 1
     End Sub
     Private Sub sprSFT015_ClipboardPasting(sender As Object, e As FarPoint.Win.Spread.ClipboardPastingEventArgs) Handles sprSFT015.ClipboardPasting
-        ' A paste flags only the active row. Other rows in a pasted block are not marked for
-        ' saving.
-        sprSFT015_Sheet1.Cells(sprSFT015_Sheet1.ActiveRowIndex, 0).Tag = 1
+        ' A paste flags every row of the pasted block, starting at the active row.
+        MarkPastedRows(sprSFT015_Sheet1)
     End Sub
 
     Private Sub sprSFT016_EditChange(sender As Object, e As FarPoint.Win.Spread.EditorNotifyEventArgs) Handles sprSFT016.EditChange
@@ -930,7 +939,14 @@ Error_Handler:
     End Sub
 
     Private Sub sprSFT016_ClipboardPasting(sender As Object, e As FarPoint.Win.Spread.ClipboardPastingEventArgs) Handles sprSFT016.ClipboardPasting
-        sprSFT016_Sheet1.Cells(sprSFT016_Sheet1.ActiveRowIndex, 0).Tag = 1
+        MarkPastedRows(sprSFT016_Sheet1)
+    End Sub
+
+    Private Sub MarkPastedRows(ByVal sheet As FarPoint.Win.Spread.SheetView)
+        Dim intLines As Integer = Split(Clipboard.GetText().TrimEnd(ControlChars.Cr, ControlChars.Lf), vbLf).Length
+        For r As Integer = sheet.ActiveRowIndex To Math.Min(sheet.ActiveRowIndex + intLines, sheet.RowCount) - 1
+            sheet.Cells(r, 0).Tag = 1
+        Next
     End Sub
 
     Private Sub lnkDownloadTemplate_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkDownloadTemplate.LinkClicked
