@@ -288,12 +288,9 @@ Public Class frmImportAssessee
                         If dtblAssessee.Columns.Contains("TRACESTaxPayerPassword") = True Then
                             drAssesseeInfo.Item("TaxPayerPassword") = IIf(IsDBNull(dtblAssessee.Rows(X).Item("TRACESTaxPayerPassword")), "", dtblAssessee.Rows(X).Item("TRACESTaxPayerPassword")).ToString.Trim
                         End If
-                        ' From here until the handler is reset after the loop, any error moves on
-                        ' to the next statement. A row that Rows.Add rejects is then dropped
-                        ' without a message, and mapping errors in later source rows are passed
-                        ' over too. The setting stays in force for every later iteration, not just
-                        ' this one.
-                        On Error Resume Next
+                        ' Any error here or in later source rows goes to the handler, which shows
+                        ' a message, and the collected rows are not saved.
+                        On Error GoTo Err_Handler
                         dtblAssesseeInfo.Rows.Add(drAssesseeInfo)
                     End If
                 End If
@@ -456,7 +453,7 @@ Public Class frmImportAssessee
                 End If
 
                 'new TDS Return dtails
-                StrSQL = "Select * From TDS Return Details Where AssesseeNo=" & StrOldAssesseeNo.ToString & " And AY >= '2014'"
+                StrSQL = "Select * From [TDS Return Details] Where AssesseeNo=" & StrOldAssesseeNo.ToString & " And AY >= '2014'"
                 ' The AY filter compares strings, which orders correctly only for four-digit
                 ' years. The reader is opened even when the copy below is skipped, and it is
                 ' closed after the block either way.
@@ -580,6 +577,11 @@ Public Class frmImportAssessee
         ' This refreshes the assessee index so the imported clients appear.
         frmAssesseeIndex.LoadGroup()
 Exit_Err_Handler:
+        On Error Resume Next
+        If rstTPItD IsNot Nothing Then rstTPItD.Close()
+        cnAssessee.Close()
+        cnTPForms.Close()
+        cnTPAdmin.Close()
         Exit Sub
 ' The message names the method and the error, and Resume leaves through the exit label.
 Err_Handler:
