@@ -581,6 +581,7 @@ Public Class frmImportChallanFromCSI
     Private Sub btnImportPDF_Click(sender As Object, e As EventArgs) Handles btnImportPDF.Click
         sprChallan_Sheet1.RowCount = 0
         sprChallan_Sheet1.RowCount = 50
+        ApplyMode(ImportMode.ChallanCSV)
         ' Single file mode
         If ChkBulkImport.Checked = False Then
             Dim ofd As New OpenFileDialog()
@@ -688,6 +689,7 @@ ErrorHandler:
         Finally
             Cursor = Cursors.Default
         End Try
+        ApplyMode(ImportMode.ChallanCSV)
         If sprChallan_Sheet1.NonEmptyRowCount > 0 Then
             GalreRen_TDS.ShowMessage("Challan CSV imported successfully.")
         Else
@@ -763,7 +765,7 @@ ErrorHandler:
             Dim availAmt As String = GetCsvField(fields, colIndex, "Available Amount")
             ' Duplicates are checked only against rows already in dt. Callers clear dt first, so
             ' this drops repeats within the same file only.
-            If IsDuplicateChallan(dt, bsrCode, challanSerialNo, tenderDate) Then Continue For
+            If IsDuplicateChallan(dt, bsrCode, challanSerialNo, If(IsDate(tenderDate), Convert.ToDateTime(tenderDate).ToString(), "")) Then Continue For
 
             Dim row As DataRow = dt.NewRow()
             row("TAN") = deductorTan
@@ -936,7 +938,7 @@ ErrorHandler:
             ' leaves both dates DBNull.
             Dim validDate As Boolean = DateTime.TryParseExact(transferVoucherDate, "dd/MM/yyyy", CultureInfo.InvariantCulture, DateTimeStyles.None, dDep)
 
-            If IsDuplicateChallan(dt, receiptNo, ddoSerialNo, transferVoucherDate) Then Continue For
+            If IsDuplicateChallan(dt, receiptNo, ddoSerialNo, If(validDate, dDep.ToString(), "")) Then Continue For
 
             Dim row As DataRow = dt.NewRow()
             row("TAN") = deductorTan
@@ -952,10 +954,10 @@ ErrorHandler:
             dt.Rows.Add(row)
             If deductorTan = row("TAN").ToString.Trim Then      ' Display records for current deductor TAN No. In Window.
                 If nextRow >= sprChallan_Sheet1.RowCount - 1 Then sprChallan_Sheet1.RowCount = sprChallan_Sheet1.RowCount + 1
-                ' When parsing fails, dDep keeps its default value, so this line writes
-                ' 01/01/0001. The next line overwrites it only with a valid date. Column 1 is
-                ' hidden in BIN mode, but AppendBINDetails reads the voucher date from it.
-                sprChallan_Sheet1.Cells(nextRow, 1).Text = dDep.ToString("dd/MM/yyyy")
+                ' This line clears the cell, and the next line fills it only with a valid date.
+                ' Column 1 is hidden in BIN mode, but AppendBINDetails reads the voucher date
+                ' from it.
+                sprChallan_Sheet1.Cells(nextRow, 1).Text = ""
                 If validDate = True Then sprChallan_Sheet1.Cells(nextRow, 1).Text = dDep.ToString("dd/MM/yyyy")
                 sprChallan_Sheet1.Cells(nextRow, 2).Text = row("BSRCode").ToString
                 sprChallan_Sheet1.Cells(nextRow, 3).Text = row("ChallanNo").ToString
@@ -1170,6 +1172,7 @@ ErrorHandler:
                         sprChallan_Sheet1.RowCount = 50
                         challanDT.Rows.Clear()
                         ImportChallanCSV(strFileName, challanDT)
+                        ApplyMode(ImportMode.ChallanCSV)
                         If sprChallan_Sheet1.NonEmptyRowCount > 0 Then
                             GalreRen_TDS.ShowMessage("Challan CSV imported successfully.")
                         Else
@@ -1191,7 +1194,7 @@ ErrorHandler:
                 ImportChallanCsvFromDialog()
             End If
         Catch ex As Exception
-
+            GalreRen_TDS.ShowErrorMessage(ex.Message)
         End Try
 
     End Sub
@@ -1292,6 +1295,7 @@ ErrorHandler:
                 ImportBINFromDialog()
             End If
         Catch ex As Exception
+            GalreRen_TDS.ShowErrorMessage(ex.Message)
         End Try
 
     End Sub
