@@ -159,7 +159,7 @@ ErrHand:
             ' "Other Details" and 2 for "Transaction Detail Record". The column 1 tag is a control
             ' name.
             sprValidation_Sheet1.Cells(gvRowIndex, 0).Tag = 0
-            sprValidation_Sheet1.Cells(gvRowIndex, 1).Tag = "msktxtAOTAN"
+            sprValidation_Sheet1.Cells(gvRowIndex, 1).Tag = "txtAIN"
             Call WriteErrorFile(gvRowIndex, strValErrMsg)
             gvRowIndex = gvRowIndex + 1
         End If
@@ -248,7 +248,7 @@ ErrHand:
         If cboCategory.Text = "" Then
             strValErrMsg = "Other Details:  Please Enter the AO Category."
             sprValidation_Sheet1.Cells(gvRowIndex, 0).Tag = 1
-            sprValidation_Sheet1.Cells(gvRowIndex, 1).Tag = "txtPRDesignation"
+            sprValidation_Sheet1.Cells(gvRowIndex, 1).Tag = "cboCategory"
             Call WriteErrorFile(gvRowIndex, strValErrMsg)
             gvRowIndex = gvRowIndex + 1
         End If
@@ -300,14 +300,14 @@ ErrHand:
         If CboPRCountry.Text = "" Then
             strValErrMsg = "AO-Resp Details:  Please Enter the Country of the responsible person."
             sprValidation_Sheet1.Cells(gvRowIndex, 0).Tag = 0
-            sprValidation_Sheet1.Cells(gvRowIndex, 1).Tag = "CboAOCountry"
+            sprValidation_Sheet1.Cells(gvRowIndex, 1).Tag = "CboPRCountry"
             Call WriteErrorFile(gvRowIndex, strValErrMsg)
             gvRowIndex = gvRowIndex + 1
         End If
         If txtPRPin.Text = "" Or Not IsNumeric(txtPRPin.Text) Then
             strValErrMsg = "AO-Resp Details:  Please Enter the PIN Code of the responsible person"
             sprValidation_Sheet1.Cells(gvRowIndex, 0).Tag = 0
-            sprValidation_Sheet1.Cells(gvRowIndex, 1).Tag = "txtPIN"
+            sprValidation_Sheet1.Cells(gvRowIndex, 1).Tag = "txtPRPin"
             Call WriteErrorFile(gvRowIndex, strValErrMsg)
             gvRowIndex = gvRowIndex + 1
         End If
@@ -315,14 +315,14 @@ ErrHand:
         If txtPREmail.Text = "" Then
             strValErrMsg = "AO-Resp Details:  Please Enter the Email ID of the responsible person."
             sprValidation_Sheet1.Cells(gvRowIndex, 0).Tag = 0
-            sprValidation_Sheet1.Cells(gvRowIndex, 1).Tag = "txtEmail"
+            sprValidation_Sheet1.Cells(gvRowIndex, 1).Tag = "txtPREmail"
             Call WriteErrorFile(gvRowIndex, strValErrMsg)
             gvRowIndex = gvRowIndex + 1
         End If
         If txtPRSTD.Text = "" Or txtPRPhone.Text = "" Then
             strValErrMsg = "AO-Resp Details:  Please Enter the STD/PHone no. of the responsible person."
             sprValidation_Sheet1.Cells(gvRowIndex, 0).Tag = 0
-            sprValidation_Sheet1.Cells(gvRowIndex, 1).Tag = "txtAOSTD"
+            sprValidation_Sheet1.Cells(gvRowIndex, 1).Tag = "txtPRSTD"
             Call WriteErrorFile(gvRowIndex, strValErrMsg)
             gvRowIndex = gvRowIndex + 1
         End If
