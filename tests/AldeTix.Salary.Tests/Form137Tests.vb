@@ -117,4 +117,32 @@ Public Class Form137Tests
         Assert.Equal({"Central Govt.", "", "1-Civil", "Finance"}, Ui.Run(Function() shown(g)))
         Deductor.CloseChildren()
     End Sub
+
+    ' A revised statement's added row keeps the DDO registration number and city typed in it.
+    <Fact>
+    Public Sub RevisedRow_KeepsItsDDODetailsWhenSaved()
+        Dim no = Deductor.Selected()
+        Sql("Delete From TDS_Form137_24GRevised Where AssesseeNo=" & no)
+        Dim revised = Function()
+                          Click(Ctl(Of Label)(DefaultForm("frmAssesseeIndex"), "lbl24GApr"))
+                          Ctl(Of ComboBox)(Child("frmForm137_24G"), "cboReturnType").SelectedIndex = 1
+                          Return Field(Of FarPoint.Win.Spread.SheetView)(Child("frmForm137_24G"), "sprDDODetailsRevised_Sheet1")
+                      End Function
+        Ui.Run(Sub()
+                   Dim sheet = revised()
+                   sheet.Cells(0, 1).Text = "Add"
+                   sheet.Cells(0, 3).Value = "PNED12345D"
+                   sheet.Cells(0, 4).Value = "DRAWING OFFICER ONE"
+                   sheet.Cells(0, 6).Value = "REG0001"
+                   sheet.Cells(0, 16).Value = "PUNE"
+                   Ctl(Of Button)(Child("frmForm137_24G"), "btnSave").PerformClick()
+               End Sub)
+        Deductor.CloseChildren()
+        Dim shown = Ui.Run(Function()
+                               Dim sheet = revised()
+                               Return {sheet.Cells(0, 4).Text, sheet.Cells(0, 6).Text, sheet.Cells(0, 16).Text}
+                           End Function)
+        Assert.Equal({"DRAWING OFFICER ONE", "REG0001", "PUNE"}, shown)
+        Deductor.CloseChildren()
+    End Sub
 End Class
