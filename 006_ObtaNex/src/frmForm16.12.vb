@@ -48,12 +48,13 @@ Partial Public Class frmForm16
     End Sub
 
     Private Sub cmdBrowse_Click(sender As System.Object, e As System.EventArgs) Handles cmdBrowse.Click
-        ' Cancelling the dialog still copies SelectedPath into txtPath.
+        ' Only a folder picked with OK is copied into txtPath; Cancel keeps the path.
         On Error Resume Next
 
         Dim objfolder As New FolderBrowserDialog
-        objfolder.ShowDialog()
-        txtPath.Text = objfolder.SelectedPath
+        If objfolder.ShowDialog() = DialogResult.OK Then
+            txtPath.Text = objfolder.SelectedPath
+        End If
 
     End Sub
 
@@ -156,6 +157,7 @@ Partial Public Class frmForm16
         ' A fresh ReportDocument is loaded on each preview, so section settings from the previous
         ' run never carry over. It must be loaded before Populate16Traces, which writes into
         ' ReportToView.
+        If ReportToView IsNot Nothing Then ReportToView.Dispose()
         ReportToView = Nothing
         ReportToView = New ReportDocument
         ReportToView.Load(Application.StartupPath & "\Reports\Form16.rpt", OpenReportMethod.OpenReportByDefault)
