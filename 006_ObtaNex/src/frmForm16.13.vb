@@ -36,7 +36,7 @@ Partial Public Class frmForm16
 
         ' Failure exits through ExitProc so the cursor is reset.
         If Not Directory.Exists(txtPath.Text) Then
-            MsgBox("Path does not exists. Please give correct Path", MsgBoxStyle.Critical + MsgBoxStyle.Information)
+            MsgBox("Path does not exists. Please give correct Path", MsgBoxStyle.Critical)
             GoTo ExitProc
         End If
         chkSelectedRecord.Checked = True
@@ -60,6 +60,7 @@ Partial Public Class frmForm16
 
             ' A fresh report is loaded for each certificate and disposed after export, so no data
             ' carries over.
+            If ReportToView IsNot Nothing Then ReportToView.Dispose()
             ReportToView = Nothing
             ReportToView = New ReportDocument
             ReportToView.Load(Application.StartupPath & "\Reports\Form16.rpt", OpenReportMethod.OpenReportByDefault)
@@ -132,6 +133,7 @@ Err_Handler:
         Dim useKIwrapper As Boolean = True
         ' validOnly = True drops certificates that fail chain validation.
         Dim certs As X509Certificate2Collection = pfxstore.Certificates.Find(X509FindType.FindByIssuerName, "", True) 'Look for valid certificates only
+        pfxstore.Close()
 
         If certs.Count = 0 Then
             Windows.Forms.MessageBox.Show("You don't have any valid digital certificate installed. Digital Signing of Certificate Failed. Checked USB Token is pluged in or not.", "Information", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
@@ -221,7 +223,7 @@ Err_Handler:
         For iLoop As Integer = 1 To intNumberOfPages
             If SignatureAllPages = True Then
                 ' Substring assumes the name ends in a four-character extension such as ".pdf".
-                objF = New FileStream(SignedCertificate.Substring(0, SignedCertificate.Length - 4) & iLoop.ToString & ".pdf", FileMode.OpenOrCreate, FileAccess.Write)
+                objF = New FileStream(SignedCertificate.Substring(0, SignedCertificate.Length - 4) & iLoop.ToString & ".pdf", FileMode.Create, FileAccess.Write)
                 If strPasswordToSet <> "" Then
                     objPdfStm = PdfStamper.CreateSignature(objPdfRdr, objF, "\"c, Nothing, True)
                 Else
@@ -307,7 +309,7 @@ Err_Handler:
                 ' Without all-pages signing, only the last page is signed, and it is written
                 ' straight to the output name.
                 If iLoop = intNumberOfPages Then
-                    objF = New FileStream(SignedCertificate, FileMode.OpenOrCreate, FileAccess.Write)
+                    objF = New FileStream(SignedCertificate, FileMode.Create, FileAccess.Write)
                     If strPasswordToSet <> "" Then
                         objPdfStm = PdfStamper.CreateSignature(objPdfRdr, objF, "\"c, Nothing, False)
                     Else
@@ -431,6 +433,10 @@ Void_VBIssue1:
         objPdfRdr1.Dispose()
         objPdfStm.Dispose()
 Exit_Handler:
+        On Error Resume Next
+        objF.Close()
+        objPdfRdr.Close()
+        objPdfRdr1.Close()
         Exit Function
 Err_Handler:
         ' Files already written for earlier pages are left as they are, and Processed is not
