@@ -54,12 +54,12 @@ Partial Public Class frmForm16TRACES
         txtTotalDepositedII.Text = Math.Round(Val(txtTotalDepositedII.Text), 2)
     End Sub
     Private Sub cmdBrowse_Click(sender As Object, e As EventArgs) Handles cmdBrowse.Click
-        ' The dialog result is not checked, so txtPath receives SelectedPath even when the dialog
-        ' is cancelled.
+        ' txtPath receives SelectedPath only when the dialog is closed with OK.
         On Error Resume Next
         Dim dlg As New FolderBrowserDialog
-        dlg.ShowDialog()
-        txtPath.Text = dlg.SelectedPath
+        If dlg.ShowDialog() = DialogResult.OK Then
+            txtPath.Text = dlg.SelectedPath
+        End If
     End Sub
 
     Private Sub cmdExit_Click(sender As Object, e As EventArgs) Handles cmdExit.Click
@@ -161,6 +161,7 @@ Partial Public Class frmForm16TRACES
 
         ' A fresh ReportDocument is created for each preview. The layout must be loaded before
         ' Populate16Traces fills it and before print options are set.
+        If Report.ReportToView IsNot Nothing Then Report.ReportToView.Dispose()
         Report.ReportToView = Nothing
         Report.ReportToView = New CrystalDecisions.CrystalReports.Engine.ReportDocument
         Report.ReportToView.Load(Application.StartupPath & "\Reports\TRACESForm16.rpt", CrystalDecisions.Shared.OpenReportMethod.OpenReportByDefault)
