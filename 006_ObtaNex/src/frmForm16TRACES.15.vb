@@ -295,7 +295,7 @@ Partial Public Class frmForm16TRACES
 
         ' If the folder does not exist, only a message is shown; nothing is exported or merged.
         If Directory.Exists(txtPath.Text) = False Then
-            MsgBox("Path does not exists. Please give correct Path", vbCritical Or vbInformation, vbOKOnly)
+            MsgBox("Path does not exists. Please give correct Path", vbCritical)
         Else
             ' This forces every query in Populate16Traces to filter on the one certificate in
             ' txtCertificateNo.
@@ -314,6 +314,7 @@ Partial Public Class frmForm16TRACES
                 End If
                 ' A new document for each certificate keeps the section suppressions and data
                 ' sources of one pass from carrying into the next.
+                If Report.ReportToView IsNot Nothing Then Report.ReportToView.Dispose()
                 Report.ReportToView = Nothing
                 Report.ReportToView = New ReportDocument
                 Report.ReportToView.Load(Application.StartupPath & "\Reports\TRACESForm16.rpt", OpenReportMethod.OpenReportByDefault)
