@@ -164,6 +164,7 @@ err_Renamed:
         ' validOnly True offers only certificates that pass Windows chain validation, so an
         ' expired or untrusted certificate never appears.
         Dim certFound As X509Certificate2Collection = store.Certificates.Find(X509FindType.FindByIssuerName, "", True)
+        store.Close()
 
         If certFound.Count = 0 Then
             ' Either button ends signing, since the answer is not read.
@@ -252,7 +253,7 @@ errHandler:
             If SignatureAllPages Then
                 ' Any file already in the signed folder with a per-page name, such as "X1.pdf", is
                 ' written over and later deleted.
-                Dim fs As FileStream = New FileStream(SignedCertificate.Substring(0, SignedCertificate.Length - 4) & pgno.ToString() & ".pdf", FileMode.OpenOrCreate, FileAccess.Write)
+                Dim fs As FileStream = New FileStream(SignedCertificate.Substring(0, SignedCertificate.Length - 4) & pgno.ToString() & ".pdf", FileMode.Create, FileAccess.Write)
 
                 If strPasswordToSet <> "" Then
 
@@ -341,7 +342,7 @@ errHandler:
                 ' Without SignatureAllPages only the last page is signed, once, straight into
                 ' SignedCertificate, and the loop ends.
                 If pgno = TotalpageCnt Then
-                    Dim fs As FileStream = New FileStream(SignedCertificate, FileMode.OpenOrCreate, FileAccess.Write)
+                    Dim fs As FileStream = New FileStream(SignedCertificate, FileMode.Create, FileAccess.Write)
 
                     If strPasswordToSet <> "" Then
 
