@@ -364,15 +364,16 @@ L1:     MsgBox("Error at frmForm16TRACESFY1819 : btnFillPartBSelected_Click " & 
     End Sub
 
     ''' <summary>
-    ''' Each click uses a new dialog. Cancelling leaves SelectedPath at the new dialog's default,
-    ''' and that value still overwrites txtPath.
+    ''' Each click uses a new dialog. Only a folder picked with OK overwrites txtPath; Cancel keeps
+    ''' it.
     ''' </summary>
     Private Sub cmdBrowse_Click(sender As Object, e As EventArgs) Handles cmdBrowse.Click
         ' Errors from the dialog are ignored and txtPath keeps whatever was assigned last.
         On Error Resume Next
         Dim FBD As New FolderBrowserDialog
-        FBD.ShowDialog()
-        txtPath.Text = FBD.SelectedPath
+        If FBD.ShowDialog() = DialogResult.OK Then
+            txtPath.Text = FBD.SelectedPath
+        End If
     End Sub
 
     ''' <summary>
