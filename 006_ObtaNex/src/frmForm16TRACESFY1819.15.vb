@@ -37,8 +37,9 @@ Partial Public Class frmForm16TRACESFY1819
             blnMarginChange = False
         End If
 
-        ' The old reference is dropped before a new document is made. The preview window gets
+        ' The old document is disposed before a new one is made. The preview window gets
         ' whichever document is built here.
+        If Report.ReportToView IsNot Nothing Then Report.ReportToView.Dispose()
         Report.ReportToView = Nothing
 
         Report.ReportToView = New ReportDocument
@@ -416,7 +417,7 @@ ErrHandler1:
             Me.Cursor = Cursors.Default
             Exit Sub
         ElseIf Directory.Exists(txtPath.Text) = False Then
-            MsgBox("Path does not exists. Please give correct Path", MsgBoxStyle.Critical Or MsgBoxStyle.Information, MsgBoxStyle.OkOnly)
+            MsgBox("Path does not exists. Please give correct Path", MsgBoxStyle.Critical)
             Me.Cursor = Cursors.Default
             Exit Sub
         End If
@@ -444,6 +445,7 @@ ErrHandler1:
                 blnMarginChange = False
             End If
 
+            If Report.ReportToView IsNot Nothing Then Report.ReportToView.Dispose()
             Report.ReportToView = Nothing
 
             Report.ReportToView = New ReportDocument
