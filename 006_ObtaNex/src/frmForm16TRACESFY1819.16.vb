@@ -174,6 +174,7 @@ Err_Handler:
         ' offered expired or untrusted ones.
         Dim certificates As X509Certificate2Collection =
           store.Certificates.Find(X509FindType.FindByIssuerName, "", True)
+        store.Close()
         If certificates.Count = 0 Then
             MessageBox.Show("You don't have any valid digital certificate installed. Digital Signing of Certificate Failed. Checked USB Token is pluged in or not.", "Information", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
 
@@ -252,7 +253,7 @@ Err_Handler:
                 ' Each page is signed into its own numbered file. For output "x.pdf" with three
                 ' pages this writes x1.pdf, x2.pdf and x3.pdf. SignedCertificate must end in a
                 ' four-character extension for the Substring to cut it off.
-                Dim newCertificate As FileStream = New FileStream(SignedCertificate.Substring(0, SignedCertificate.Length - 4) + sharedi.ToString + ".pdf", FileMode.OpenOrCreate,
+                Dim newCertificate As FileStream = New FileStream(SignedCertificate.Substring(0, SignedCertificate.Length - 4) + sharedi.ToString + ".pdf", FileMode.Create,
                                               FileAccess.Write)
 
                 If strPasswordToSet <> "" Then
@@ -357,7 +358,7 @@ Err_Handler:
                 ' straight to SignedCertificate, with no numbered files.
                 If sharedi = pagesCount Then
 
-                    Dim newCertificate As FileStream = New FileStream(SignedCertificate, FileMode.OpenOrCreate,
+                    Dim newCertificate As FileStream = New FileStream(SignedCertificate, FileMode.Create,
                                               FileAccess.Write)
 
                     If strPasswordToSet <> "" Then
