@@ -93,6 +93,32 @@ Public Class Form130Tests
         Deductor.CloseChildren()
     End Sub
 
+    ' With ten manual certificates saved, New proposes number 11, not a repeat of 10.
+    <Fact>
+    Public Sub ManualCertificate_NewAfterTenSaved_ProposesEleven()
+        Dim no = Steps.Selected()
+        Sql("Delete From TDS_TRACES_Certificate_Info_16 Where AssesseeNo=" & no & " And FormType='16New-Manual'")
+        Dim proposed = Ui.Run(Function()
+                                  Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form16FY1819ToolStripMenuItem7").PerformClick()
+                                  Dim f = Deductor.Child("frmForm130_16")
+                                  Ctl(Of RadioButton)(f, "radManual").Checked = True
+                                  Ctl(Of Button)(f, "btnNew").PerformClick()
+                                  Dim first = Ctl(Of TextBox)(f, "txtCertificateNo").Text
+                                  Dim prefix = first.Substring(0, first.Length - 1)
+                                  For n = 1 To 10
+                                      If n > 1 Then Ctl(Of Button)(f, "btnNew").PerformClick()
+                                      Ctl(Of TextBox)(f, "txtEmployeeName").Text = "NUMBERED EMPLOYEE " & n
+                                      Ctl(Of TextBox)(f, "txtEmployeePAN").Text = "AAAPN123" & (n Mod 10) & "N"
+                                      Ctl(Of Button)(f, "btnSave").PerformClick()
+                                  Next
+                                  Ctl(Of Button)(f, "btnNew").PerformClick()
+                                  Return prefix & "|" & Ctl(Of TextBox)(f, "txtCertificateNo").Text
+                              End Function)
+        Dim parts = proposed.Split("|"c)
+        Assert.Equal(parts(0) & "11", parts(1))
+        Deductor.CloseChildren()
+    End Sub
+
     <Fact>
     Public Sub CertificateFrom24Q_TakesTheAnnexureAndTheQuarterSavedThroughForm138()
         Dim no = Steps.Selected()
