@@ -193,9 +193,8 @@ Err_Handler:
 
     ''' <summary>
     ''' Makes sure the certificate info table exists. On an existing table it also widens
-    ''' CertificateNo and adds four columns. A freshly created table gets PeriodFrom and PeriodTo
-    ''' but not CertificateNumber or CertificateStatus. Those two arrive only on a later call,
-    ''' through the existing-table branch.
+    ''' CertificateNo and adds four columns. A freshly created table gets all four, PeriodFrom,
+    ''' PeriodTo, CertificateNumber and CertificateStatus, at once.
     ''' </summary>
     Private Sub CheckTableTDS_TRACES_Certificate_Info_16()
         On Error GoTo Err_Handler
@@ -262,7 +261,9 @@ Err_Handler:
              "[Address5] [nvarchar](max) NULL," & _
              "[TotalTDSDeposited] [float] NULL," & _
              "[AmtToWord] [nvarchar](max) NULL," & _
-             "[TotalTDSDeducted] [float] NULL" & _
+             "[TotalTDSDeducted] [float] NULL," & _
+             "[CertificateNumber] [nvarchar](50) NULL," & _
+             "[CertificateStatus] [nvarchar](50) NULL" & _
              ") ON [PRIMARY]"
                 RunSQL(strSql)
 
@@ -323,7 +324,9 @@ Err_Handler:
                 "Address5 nvarchar(350) NULL," & _
                 "TotalTDSDeposited Double NULL," & _
                 "AmtToWord nvarchar(350) NULL," & _
-                "TotalTDSDeducted Double NULL)"
+                "TotalTDSDeducted Double NULL," & _
+                "CertificateNumber nvarchar(50) NULL," & _
+                "CertificateStatus nvarchar(50) NULL)"
 
                 RunSQL(strSql)
 
