@@ -363,7 +363,7 @@ LineError:
         ' NonEmptyRowCount limits the loop to rows up to the last used one, so blank rows in
         ' between are still visited.
         For i As Integer = 0 To sprSection10_Sheet1.NonEmptyRowCount - 1
-            If Val(sprSection10_Sheet1.Cells(i, 1).Value) = 0 Then
+            If Val(sprSection10_Sheet1.Cells(i, 2).Value) = 0 Then
                 'no need to save
             Else
                 drOtherUnderSec10 = dtOtherUnderSec10.NewRow
