@@ -642,8 +642,10 @@ Partial Public Class frmForm16TRACESFY1819
             UpdateDataSet(strSql10D, dtFormDeduction10Table)
             UpdateDataSet(StrSql24Q, dt80)
             '--------------------------------------------------------------------
-            dtFormTable.Rows.Add(dRowFormData)
-            UpdateDataSet(strSql1, dtFormTable)
+            If dRowFormData.RowState = DataRowState.Detached Then
+                dtFormTable.Rows.Add(dRowFormData)
+                UpdateDataSet(strSql1, dtFormTable)
+            End If
             lngSalaryCtr = lngSalaryCtr + 1
         Loop
 L40:
