@@ -542,10 +542,12 @@ Partial Public Class frmForm16
             ' Math.Round rounds half to even. For example, 150000.455 becomes 150000.46, while
             ' 150000.445 becomes 150000.44.
             dr1("Gross80CCE") = Math.Round(dbl80CCEIncome, 2)
-            dt1.Rows.Add(dr1)
             ' The header is written only after its investment total is known. The Chapter VI-A
             ' details that follow do not feed back into it.
-            UpdateDataSet(strdeductee, dt1)
+            If dr1.RowState = DataRowState.Detached Then
+                dt1.Rows.Add(dr1)
+                UpdateDataSet(strdeductee, dt1)
+            End If
 
             strSQL = "Delete From TDS_TRACES_Form16_ChapVIA_Details Where AssesseeNo =" & strAssesseeNoSql & " And AY ='" &
                 strAYSql & "'  And FormType ='" + strFormType + "' And CertificateNo='" & strCertNoSql & "'"
