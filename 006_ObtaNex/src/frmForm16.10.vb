@@ -566,8 +566,10 @@ Partial Public Class frmForm16
 
             ' The Part B row is added and saved only after Gross80CCE is set. Saving it earlier
             ' would store the row without that total.
-            tblTDS16.Rows.Add(newRow16)
-            UpdateDataSet(rs16SQL, tblTDS16)
+            If newRow16.RowState = DataRowState.Detached Then
+                tblTDS16.Rows.Add(newRow16)
+                UpdateDataSet(rs16SQL, tblTDS16)
+            End If
 
             'Chapter VI-A
 
