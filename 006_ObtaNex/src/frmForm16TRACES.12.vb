@@ -372,8 +372,10 @@ Partial Public Class frmForm16TRACES
             Connect.UpdateDataSet("Select * From TDS_TRACES_Form16_Investment_Details", dtPartInvest)
 
             rowFDR.Item("Gross80CCE") = Round(dblGrossTaxableAmt, 2)
-            dtPartB.Rows.Add(rowFDR)
-            Connect.UpdateDataSet("Select * From TDS_TRACES_Form_16_PartB", dtPartB)
+            If rowFDR.RowState = DataRowState.Detached Then
+                dtPartB.Rows.Add(rowFDR)
+                Connect.UpdateDataSet("Select * From TDS_TRACES_Form_16_PartB", dtPartB)
+            End If
 
             '** Form 16 Chapter VI A Deduction Other Than 80C, 80CCC & 80CCD
             Dim dtPartChapVIA As DataTable
