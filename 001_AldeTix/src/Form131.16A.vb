@@ -188,6 +188,8 @@ Partial Public Class frmForm131_16A
 ExitHandler:
         Exit Sub
 ErrHandler:
+        If rsTmp IsNot Nothing AndAlso Not rsTmp.IsClosed Then rsTmp.Close()
+        If rsTmpMysql IsNot Nothing AndAlso Not rsTmpMysql.IsClosed Then rsTmpMysql.Close()
         MsgBox("Error at frmForm131_16A  : cboCertificateList_SelectedIndexChanged " & vbCrLf & Err.Description, MsgBoxStyle.Information)
         Resume ExitHandler
 
