@@ -437,6 +437,8 @@ Errov:
 ' Any error shows a message and then jumps to Errov to leave. Fields filled before the error keep
 ' their new values, and later ones are left as they were.
 Errov1:
+        If rdoData IsNot Nothing AndAlso Not rdoData.IsClosed Then rdoData.Close()
+        If rdoMyData IsNot Nothing AndAlso Not rdoMyData.IsClosed Then rdoMyData.Close()
         MsgBox("Error at frmForm16 : cboCertificateList_SelectedIndexChanged " + vbCrLf + Err.Description, vbInformation)
         Resume Errov
     End Sub
