@@ -119,6 +119,28 @@ Public Class Form130Tests
         Deductor.CloseChildren()
     End Sub
 
+    ' A section 10 allowance typed without its section number is saved with its amount.
+    <Fact>
+    Public Sub ManualCertificate_Section10AllowanceSaved()
+        Dim no = Steps.Selected()
+        Dim certNo As String = Nothing
+        Ui.Run(Sub()
+                   Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form16FY1819ToolStripMenuItem7").PerformClick()
+                   Dim f = Deductor.Child("frmForm130_16")
+                   Ctl(Of RadioButton)(f, "radManual").Checked = True
+                   Ctl(Of Button)(f, "btnNew").PerformClick()
+                   Ctl(Of TextBox)(f, "txtEmployeeName").Text = "ALLOWANCE EMPLOYEE"
+                   Ctl(Of TextBox)(f, "txtEmployeePAN").Text = "AAAPL1234L"
+                   Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprSection10_Sheet1")
+                   sheet.Cells(0, 2).Text = "Children education allowance"
+                   sheet.Cells(0, 3).Value = 2400
+                   Ctl(Of Button)(f, "btnSave").PerformClick()
+                   certNo = Ctl(Of TextBox)(f, "txtCertificateNo").Text
+               End Sub)
+        Assert.Equal("2400", CStr(Sql("Select Amount From TDS_TRACES_Form16New_OtherDeduction10_Details Where AssesseeNo=" & no & " And CertificateNo='" & certNo & "' And FormType='16New-Manual'")))
+        Deductor.CloseChildren()
+    End Sub
+
     <Fact>
     Public Sub CertificateFrom24Q_TakesTheAnnexureAndTheQuarterSavedThroughForm138()
         Dim no = Steps.Selected()
