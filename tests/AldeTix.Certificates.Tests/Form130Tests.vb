@@ -141,6 +141,29 @@ Public Class Form130Tests
         Deductor.CloseChildren()
     End Sub
 
+    ' On a database without the certificate table, a manual certificate saved on the form's first
+    ' opening is listed in the register with no error.
+    <Fact>
+    Public Sub ManualCertificate_SavedOnAFreshDatabase_ListedInTheRegister()
+        Steps.Selected()
+        Sql("Drop Table If Exists TDS_TRACES_Certificate_Info_16")
+        Ui.Messages.Clear()
+        Dim register = Ui.Run(Function()
+                                  Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form16FY1819ToolStripMenuItem7").PerformClick()
+                                  Dim f = Deductor.Child("frmForm130_16")
+                                  Ctl(Of RadioButton)(f, "radManual").Checked = True
+                                  Ctl(Of Button)(f, "btnNew").PerformClick()
+                                  Ctl(Of TextBox)(f, "txtEmployeeName").Text = "REGISTER EMPLOYEE"
+                                  Ctl(Of TextBox)(f, "txtEmployeePAN").Text = "AAAPR1234R"
+                                  Ctl(Of Button)(f, "btnSave").PerformClick()
+                                  Ctl(Of RadioButton)(f, "rad24Q").Checked = True
+                                  Ctl(Of RadioButton)(f, "radManual").Checked = True
+                                  Return SheetText(Field(Of FarPoint.Win.Spread.SheetView)(f, "sprRegister_Sheet1"))
+                              End Function)
+        Assert.True(register.Contains("REGISTER EMPLOYEE"), register & " | " & String.Join(" | ", Ui.Messages))
+        Deductor.CloseChildren()
+    End Sub
+
     <Fact>
     Public Sub CertificateFrom24Q_TakesTheAnnexureAndTheQuarterSavedThroughForm138()
         Dim no = Steps.Selected()
