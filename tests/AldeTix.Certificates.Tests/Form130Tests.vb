@@ -182,6 +182,26 @@ Public Class Form130Tests
         Deductor.CloseChildren()
     End Sub
 
+    ' Two employees of one name and no PAN, each saved through the salary annexure, get their
+    ' certificates with no error.
+    <Fact>
+    Public Sub Certificate_TwoEmployeesOfOneNameWithoutPAN_Generated()
+        Dim no = Steps.Selected()
+        Sql("Delete From " & Annual & " Where AssesseeNo=" & no)
+        For Each salary In {600000, 700000}
+            Dim annexure = SalaryReturns.Annexure("EMPLOYEE TWIN", "PANNOTAVBL", salary)
+            Ui.Run(Sub() Ctl(Of Button)(annexure, "btnF5").PerformClick())
+            Deductor.CloseChildren()
+        Next
+        Ui.Messages.Clear()
+        Ui.Run(Sub()
+                   Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form16FY1819ToolStripMenuItem7").PerformClick()
+                   Ctl(Of Button)(Deductor.Child("frmForm130_16"), "btnGenerateCertificate").PerformClick()
+               End Sub)
+        Assert.True(Ui.Messages.SequenceEqual({"This will delete all existing generated certificate for the selected criterion and generate the certificate freshly. Do you want to continue?", "Certificate Generate Successfully"}), String.Join(" | ", Ui.Messages))
+        Deductor.CloseChildren()
+    End Sub
+
     ' The employee's Q1 salary row saved through Form 138 (tax 7000) and the year's computation
     ' saved through the Q4 salary annexure.
     Private Shared Sub EnterReturn(no As Long)
