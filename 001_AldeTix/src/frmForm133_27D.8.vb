@@ -110,7 +110,7 @@ Partial Public Class frmForm133_27D
             ' cells add 0 through Val, and Val("") is 0 for the first pass. Cells 100, blank and
             ' 250.5 give 350.5. The running sum is written back into the text box after each row.
             For i = 0 To sprPaymentSummary_Sheet1.NonEmptyRowCount - 1
-                txtAmtPaidTotal.Text = Val(txtAmtPaidTotal.Text) + Val(sprPaymentSummary_Sheet1.Cells(i, 0).Value)
+                txtAmtPaidTotal.Text = (Val(txtAmtPaidTotal.Text) + Val(sprPaymentSummary_Sheet1.Cells(i, 0).Value)).ToString(System.Globalization.CultureInfo.InvariantCulture)
             Next
         End If
     End Sub
