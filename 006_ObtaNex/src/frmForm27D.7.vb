@@ -72,7 +72,7 @@ Partial Public Class frmForm27D
                 txtAmtPaidTotal.Text = ""
                 ' Only rows 0 to NonEmptyRowCount - 1 are added.
                 For i = 0 To .NonEmptyRowCount - 1
-                    txtAmtPaidTotal.Text = Val(txtAmtPaidTotal.Text) + Val(.Cells(i, 0).Value)
+                    txtAmtPaidTotal.Text = (Val(txtAmtPaidTotal.Text) + Val(.Cells(i, 0).Value)).ToString(System.Globalization.CultureInfo.InvariantCulture)
                 Next
             End If
         End With
