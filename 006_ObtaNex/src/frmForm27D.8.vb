@@ -181,7 +181,7 @@ L3:
             strCertificateNumber = Replace(sprRegister_Sheet1.Cells(j, 4).Text, "'", "''")
             strCertificateStatus = Replace(sprRegister_Sheet1.Cells(j, 5).Text, "'", "''")
 
-            strQry = "Update [TDS_Form27D] Set CertificateNumber = '" & strCertificateNumber & "', CertificateStatus = '" & strCertificateStatus & "' Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & txtAY.Text & "' And Quarter = '" & "Quarter-" & Strings.Right(cboQuarter.Text, 1) & "'"
+            strQry = "Update TDS_Form27D Set CertificateNumber = '" & strCertificateNumber & "', CertificateStatus = '" & strCertificateStatus & "' Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & txtAY.Text & "' And Quarter = '" & "Quarter-" & Strings.Right(cboQuarter.Text, 1) & "'"
 
             If rad27EQ.Checked = True Then
                 strQry = strQry & " And CertificateGeneratedFrom = '" & "27EQ'"
