@@ -58,6 +58,7 @@ Partial Public Class frmForm131_16A
 
             strSQL = "Delete From TDS_Form16A_PaymentSummary  " & _
                     "Where AssesseeNo =" & lblAssesseeNo.Text & _
+                    " And AY ='" & txtAY.Text & "'" & _
                     " And Quarter = '" & "Quarter-" & Strings.Right(cboQuarter.Text, 1) & "' " & _
                     "And CertificateID IN (Select CertificateID From TDS_Form16A Where AssesseeNo =" & lblAssesseeNo.Text & _
                     " And AY ='" & txtAY.Text & "'" & _
@@ -69,6 +70,7 @@ Partial Public Class frmForm131_16A
 
             strSQL = "Delete From TDS_Form16A_AnnexureI  " & _
                     "Where AssesseeNo =" & lblAssesseeNo.Text & _
+                    " And AY ='" & txtAY.Text & "'" & _
                     " And Quarter = '" & "Quarter-" & Strings.Right(cboQuarter.Text, 1) & "' " & _
                     "And CertificateID IN (Select CertificateID From TDS_Form16A Where AssesseeNo =" & lblAssesseeNo.Text & _
                     " And AY ='" & txtAY.Text & "'" & _
@@ -79,6 +81,7 @@ Partial Public Class frmForm131_16A
 
             strSQL = "Delete From TDS_Form16A_AnnexureII  " & _
                     "Where AssesseeNo =" & lblAssesseeNo.Text & _
+                    " And AY ='" & txtAY.Text & "'" & _
                     " And Quarter = '" & "Quarter-" & Strings.Right(cboQuarter.Text, 1) & "' " & _
                     "And CertificateID IN (Select CertificateID From TDS_Form16A Where AssesseeNo =" & lblAssesseeNo.Text & _
                     " And AY ='" & txtAY.Text & "'" & _
@@ -610,7 +613,7 @@ Partial Public Class frmForm131_16A
                 strDeducteeName = IIf(IsDBNull(rsD1.Item("DudecteeName")), "", rsD1.Item("DudecteeName"))
                 Dim strDeducteePAN As String = IIf(IsDBNull(rsD1.Item("DudecteePAN")), "", rsD1.Item("DudecteePAN"))
 
-                If strTempName <> strDeducteeName Then
+                If strTempName <> strDeducteeName Or intC = 1 Then
                     CID += 1
                     If intC = 1 Then
                         'temp fix
@@ -659,7 +662,7 @@ Partial Public Class frmForm131_16A
                         Dim TDS, STAX As Double
 
                         strSQL = "Select Sum(TotalTaxDeducted)as TotalTaxDeducted, sum(TotalTaxDeposited) As TotalTaxDeposited From " & tblSource & " T  Where AssesseeNo = " & lblAssesseeNo.Text & "  And ReturnType = '" & IIf(blnRevised = True, "Revised", "Original") & "' And Isnull(UpdationMode,'') <> 'Delete'" & _
-                           " And DudecteeName = '" & Replace(strDeducteeName, "'", "''") & "'"
+                           " And DudecteeName = '" & Replace(strDeducteeName, "'", "''") & "' AND DudecteePAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID')"
 
                         rsNew1 = GetReader(strSQL)
 
@@ -680,7 +683,7 @@ Partial Public Class frmForm131_16A
                         Dim TDS, STAX As Double
 
                         strSQL = "Select Sum(TotalTaxDeducted)as TotalTaxDeducted, sum(TotalTaxDeposited) As TotalTaxDeposited From " & tblSource & " T  Where AssesseeNo = " & lblAssesseeNo.Text & "  And ReturnType = '" & IIf(blnRevised = True, "Revised", "Original") & "' And Ifnull(UpdationMode,'') <> 'Delete'" & _
-                            " And DudecteeName = '" & Replace(strDeducteeName, "'", "''") & "'"
+                            " And DudecteeName = '" & Replace(strDeducteeName, "'", "''") & "' AND DudecteePAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID')"
 
                         rsNew2 = GetReaderMysql(strSQL)
 
@@ -711,7 +714,7 @@ Partial Public Class frmForm131_16A
                                     " ) B on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType" & _
                                     " And A.ChallanRowNo = B.SrNo" &
                                     " Where A.AssesseeNo =" & lblAssesseeNo.Text & _
-                                    " And A.ReturnType = '" & IIf(blnRevised = True, "Revised", "Original") & "' And DudecteeName = '" & Replace(strDeducteeName, "'", "''") & "'" &
+                                    " And A.ReturnType = '" & IIf(blnRevised = True, "Revised", "Original") & "' And DudecteeName = '" & Replace(strDeducteeName, "'", "''") & "' AND DudecteePAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID')" &
                                      " And Isnull(A.UpdationMode,'') Not IN ('Delete') "
 
 
@@ -752,7 +755,7 @@ Partial Public Class frmForm131_16A
                                    " ) B on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType" & _
                                    " And A.ChallanRowNo = B.SrNo" &
                                    " Where A.AssesseeNo =" & lblAssesseeNo.Text & _
-                                   " And A.ReturnType = '" & IIf(blnRevised = True, "Revised", "Original") & "' And DudecteeName = '" & Replace(strDeducteeName, "'", "''") & "'" &
+                                   " And A.ReturnType = '" & IIf(blnRevised = True, "Revised", "Original") & "' And DudecteeName = '" & Replace(strDeducteeName, "'", "''") & "' AND DudecteePAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID')" &
                                     " And Ifnull(A.UpdationMode,'') Not IN ('Delete') "
 
 
@@ -795,7 +798,7 @@ Partial Public Class frmForm131_16A
                         strSQL = "Select A.ChallanRowNo ,  B.BankBranchCodeReceiptNo, B.DateOfChallan , B.ChallanDDOSNo, sum(A.TotalTaxDeposited) as TotalTaxDeposited  From " & tblSource & " A Left Join " & _
                               " (Select AssesseeNo,  ReturnType, SrNo, BankBranchCodeReceiptNo, DateOfChallan, ChallanDDOSNo From " & tblChallanSource & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnRevised = True, "Revised", "Original") & "'  And Upper( Left(ModeOfDeposit,1) ) = 'B' ) B" & _
                               " on A.AssesseeNo = B.AssesseeNo And  A.ReturnType = B.ReturnType And A.ChallanRowNo = B.SrNo Where A.AssesseeNo =" & lblAssesseeNo.Text & " And Isnull( A.UpdationMode,'') Not IN ('Delete') " & _
-                              " And A.ReturnType = '" & IIf(blnRevised = True, "Revised", "Original") & "' And RTrim(LTrim(DudecteeName)) = '" & Replace(strDeducteeName, "'", "''") & "' " & _
+                              " And A.ReturnType = '" & IIf(blnRevised = True, "Revised", "Original") & "' And RTrim(LTrim(DudecteeName)) = '" & Replace(strDeducteeName, "'", "''") & "' AND DudecteePAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID') " & _
                               "Group By A.ChallanRowNo ,  B.BankBranchCodeReceiptNo, B.DateOfChallan , B.ChallanDDOSNo"
 
                         Dim rsNew As SqlClient.SqlDataReader
@@ -831,7 +834,7 @@ Partial Public Class frmForm131_16A
                         strSQL = "Select A.ChallanRowNo ,  B.BankBranchCodeReceiptNo, B.DateOfChallan , B.ChallanDDOSNo, sum(A.TotalTaxDeposited) as TotalTaxDeposited  From " & tblSource & " A Left Join " & _
                                                   " (Select AssesseeNo,  ReturnType, SrNo, BankBranchCodeReceiptNo, DateOfChallan, ChallanDDOSNo From " & tblChallanSource & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnRevised = True, "Revised", "Original") & "'  And Upper( Left(ModeOfDeposit,1) ) = 'B' ) B" & _
                                                   " on A.AssesseeNo = B.AssesseeNo And  A.ReturnType = B.ReturnType And A.ChallanRowNo = B.SrNo Where A.AssesseeNo =" & lblAssesseeNo.Text & " And Ifnull( A.UpdationMode,'') Not IN ('Delete') " & _
-                                                  " And A.ReturnType = '" & IIf(blnRevised = True, "Revised", "Original") & "' And RTrim(LTrim(DudecteeName)) = '" & Replace(strDeducteeName, "'", "''") & "' " & _
+                                                  " And A.ReturnType = '" & IIf(blnRevised = True, "Revised", "Original") & "' And RTrim(LTrim(DudecteeName)) = '" & Replace(strDeducteeName, "'", "''") & "' AND DudecteePAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID') " & _
                                                   "Group By A.ChallanRowNo ,  B.BankBranchCodeReceiptNo, B.DateOfChallan , B.ChallanDDOSNo"
 
                         Dim rsNew2 As MySqlDataReader
