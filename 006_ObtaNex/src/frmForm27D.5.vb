@@ -73,22 +73,22 @@ Partial Public Class frmForm27D
 
             ' Child rows are removed before the TDS_Form27D rows because each child delete finds
             ' its CertificateIDs through a subquery on TDS_Form27D. Once the parent rows are gone,
-            ' that subquery matches nothing. The AY is checked only inside the subquery, and only
-            ' certificates marked as generated from 27EQ are touched.
+            ' that subquery matches nothing. Only certificates of this AY marked as generated from
+            ' 27EQ are touched.
             strQuery = "Delete From TDS_Form27D_PaymentSummary  Where AssesseeNo =" & lblAssesseeNo.Text _
-                       & " And Quarter = 'Quarter-" & Microsoft.VisualBasic.Right(cboQuarter.Text, 1) & "' And CertificateID IN (Select CertificateID From TDS_Form27D Where AssesseeNo =" & lblAssesseeNo.Text & _
+                       & " And AY ='" & strAY & "' And Quarter = 'Quarter-" & Microsoft.VisualBasic.Right(cboQuarter.Text, 1) & "' And CertificateID IN (Select CertificateID From TDS_Form27D Where AssesseeNo =" & lblAssesseeNo.Text & _
                            " And AY ='" & strAY & "' And Quarter = 'Quarter-" & Microsoft.VisualBasic.Right(cboQuarter.Text, 1) & "' And CertificateGeneratedFrom = '27EQ' )"
 
 
             Connect.RunSql(strQuery)
 
             strQuery = "Delete From TDS_Form27D_AnnexureI  Where AssesseeNo =" & lblAssesseeNo.Text _
-                       & " And Quarter = 'Quarter-" & Microsoft.VisualBasic.Right(cboQuarter.Text, 1) & "' And CertificateID IN (Select CertificateID From TDS_Form27D Where AssesseeNo =" & lblAssesseeNo.Text & _
+                       & " And AY ='" & strAY & "' And Quarter = 'Quarter-" & Microsoft.VisualBasic.Right(cboQuarter.Text, 1) & "' And CertificateID IN (Select CertificateID From TDS_Form27D Where AssesseeNo =" & lblAssesseeNo.Text & _
                            " And AY ='" & strAY & "' And Quarter = 'Quarter-" & Microsoft.VisualBasic.Right(cboQuarter.Text, 1) & "' And CertificateGeneratedFrom = '27EQ' )"
             Connect.RunSql(strQuery)
 
             strQuery = "Delete From TDS_Form27D_AnnexureII  Where AssesseeNo =" & lblAssesseeNo.Text _
-                       & " And Quarter = 'Quarter-" & Microsoft.VisualBasic.Right(cboQuarter.Text, 1) & "' And CertificateID IN (Select CertificateID From TDS_Form27D Where AssesseeNo =" & lblAssesseeNo.Text & _
+                       & " And AY ='" & strAY & "' And Quarter = 'Quarter-" & Microsoft.VisualBasic.Right(cboQuarter.Text, 1) & "' And CertificateID IN (Select CertificateID From TDS_Form27D Where AssesseeNo =" & lblAssesseeNo.Text & _
                            " And AY ='" & strAY & "' And Quarter = 'Quarter-" & Microsoft.VisualBasic.Right(cboQuarter.Text, 1) & "' And CertificateGeneratedFrom = '27EQ' )"
             Connect.RunSql(strQuery)
 
