@@ -40,7 +40,7 @@ Partial Public Class frmForm16
             GoTo ExitProc
         End If
         chkSelectedRecord.Checked = True
-        If chkStartCertificate.Checked Then
+        If chkStartCertificate.Checked And cboCertificateList.SelectedIndex >= 0 Then
             ' Export resumes from the currently selected certificate instead of the first.
             iCounter = cboCertificateList.SelectedIndex
         Else
@@ -102,6 +102,10 @@ ExitProc:
         Cursor = Cursors.Default
         Exit Sub
 Err_Handler:
+        If ReportToView IsNot Nothing Then
+            ReportToView.Dispose()
+            ReportToView = Nothing
+        End If
         MsgBox("Error at frmForm16 : btnBulkExport " & vbCrLf & Err.Description, MsgBoxStyle.Information)
         Resume ExitProc
     End Sub
