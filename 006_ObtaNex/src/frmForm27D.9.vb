@@ -114,6 +114,10 @@ ExitProc:
         Me.Cursor = Cursors.Default
         Exit Sub
 ErrFill:
+        If Report.ReportToView IsNot Nothing Then
+            Report.ReportToView.Dispose()
+            Report.ReportToView = Nothing
+        End If
         MsgBox("Error at frmForm27D : btnBulkExport " & vbCrLf & Err.Description, MsgBoxStyle.Information)
         Resume ExitProc
     End Sub
