@@ -40,6 +40,40 @@ Public Class Form131Tests
     End Sub
 
     <Fact>
+    Public Sub Form131_FromComputation_NoPANDeducteeOfTheSameName_GetsOwnCertificate()
+        Dim no = Steps.Selected()
+        ' SUPPLIER ONE with its PAN (tax 1000), and a deductee of the same name without one (tax 4000).
+        Returns.Clear(no)
+        Dim f = Returns.Form140(50000)
+        Ui.Run(Sub()
+                   Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprEntry_Sheet1")
+                   sheet.Cells(2, 1).Value = "SUPPLIER ONE"
+                   sheet.Cells(4, 5).Value = "PANNOTAVBL"
+                   sheet.Cells(1, 1).Value = "15/05/2026"
+                   sheet.Cells(0, 1).Value = "15/05/2026"
+                   sheet.Cells(3, 1).Value = "Contractor-94C"
+                   sheet.Cells(4, 1).Value = 20000
+                   sheet.Cells(3, 3).Value = 4000
+                   sheet.Cells(0, 5).Value = 4000
+                   sheet.Cells(6, 3).Value = "Y"
+                   Ctl(Of Button)(f, "btnF5").PerformClick()
+               End Sub)
+        Deductor.CloseChildren()
+        Ui.Messages.Clear()
+        Ui.Run(Sub()
+                   Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form16ASoftwareToolStripMenuItem").PerformClick()
+                   Dim c = Deductor.Child("frmForm131_16A")
+                   Ctl(Of RadioButton)(c, "radCorporate").Checked = True
+                   Ctl(Of ComboBox)(c, "cboQuarter").SelectedIndex = 0
+                   Ctl(Of TextBox)(c, "txtReceiptNumber").Text = "QQRRSSTT"
+                   Ctl(Of Button)(c, "btnGenerateCertificate").PerformClick()
+               End Sub)
+        Assert.True("4000" = CStr(Sql("Select TotalTaxDeducted From TDS_Form16A Where AssesseeNo=" & no & " And CertificateGeneratedFrom='NonSalaryComputation' And DeducteePAN='PANNOTAVBL'")), String.Join(" | ", Ui.Messages))
+        Assert.Equal("1000", CStr(Sql("Select TotalTaxDeducted From TDS_Form16A Where AssesseeNo=" & no & " And CertificateGeneratedFrom='NonSalaryComputation' And DeducteePAN='AAAPS1234S'")))
+        Deductor.CloseChildren()
+    End Sub
+
+    <Fact>
     Public Sub Form133_GeneratedPreviewedExportedAndRegistered()
         Dim no = Steps.Selected()
         Sql("Delete From TDSForm143_NonSalaryTCSTransaction_2026_2027 Where AssesseeNo=" & no)
