@@ -74,6 +74,30 @@ Public Class Form131Tests
     End Sub
 
     <Fact>
+    Public Sub Form131_Register_SavesCustomNumber()
+        Dim no = Steps.Selected()
+        Returns.Clear(no)
+        Returns.Form140(50000)
+        Deductor.CloseChildren()
+        Ui.Messages.Clear()
+        Ui.Run(Sub()
+                   Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form16ASoftwareToolStripMenuItem").PerformClick()
+                   Dim c = Deductor.Child("frmForm131_16A")
+                   Ctl(Of RadioButton)(c, "rad26Q").Checked = True
+                   Ctl(Of ComboBox)(c, "cboQuarter").SelectedIndex = 0
+                   Ctl(Of TextBox)(c, "txtReceiptNumber").Text = "QQRRSSTT"
+                   Ctl(Of Button)(c, "btnGenerateCertificate").PerformClick()
+                   ' The register lists the quarter again; the user types a number of their own and saves.
+                   Ctl(Of ComboBox)(c, "cboQuarter").SelectedIndex = 1
+                   Ctl(Of ComboBox)(c, "cboQuarter").SelectedIndex = 0
+                   Field(Of FarPoint.Win.Spread.SheetView)(c, "sprRegister_Sheet1").Cells(0, 4).Text = "TDS/16A/0001"
+                   ClickOnPage(Ctl(Of Button)(c, "btnSaveCustomNoAndStatus"))
+               End Sub)
+        Assert.True("TDS/16A/0001" = CStr(Sql("Select CertificateNumber From TDS_Form16A Where AssesseeNo=" & no & " And CertificateGeneratedFrom='26Q'")), String.Join(" | ", Ui.Messages))
+        Deductor.CloseChildren()
+    End Sub
+
+    <Fact>
     Public Sub Form133_GeneratedPreviewedExportedAndRegistered()
         Dim no = Steps.Selected()
         Sql("Delete From TDSForm143_NonSalaryTCSTransaction_2026_2027 Where AssesseeNo=" & no)
