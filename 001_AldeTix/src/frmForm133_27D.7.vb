@@ -233,8 +233,8 @@ Partial Public Class frmForm133_27D
                             DTNewRec.Item("CertificateID") = CertID
 
                             DTNewRec.Item("AmountPaid") = Val(IIf(IsDBNull(oRs2.Item("AmountPaid")) = True, 0, oRs2.Item("AmountPaid")))
-                            DTNewRec.Item("NatureOfPayment") = SectionDescription(Microsoft.VisualBasic.Left(IIf(IsDBNull(oRs2.Item("ReturnSecCode")) = True, "", oRs2.Item("ReturnSecCode")), 1))
-                            DTNewRec.Item("SectionCode") = Microsoft.VisualBasic.Left(IIf(IsDBNull(oRs2.Item("ReturnSecCode")) = True, "", oRs2.Item("ReturnSecCode")), 1)
+                            DTNewRec.Item("NatureOfPayment") = SectionDescription(Microsoft.VisualBasic.Left(IIf(IsDBNull(oRs2.Item("ReturnSecCode")) = True, "", oRs2.Item("ReturnSecCode")), 4))
+                            DTNewRec.Item("SectionCode") = Microsoft.VisualBasic.Left(IIf(IsDBNull(oRs2.Item("ReturnSecCode")) = True, "", oRs2.Item("ReturnSecCode")), 4)
                             DTNewRec.Item("DateOfPayment") = IIf(IsDBNull(oRs2.Item("PaymentDate")) = True, "", oRs2.Item("PaymentDate"))
 
                             DTPayments27D.Rows.Add(DTNewRec)
@@ -255,8 +255,8 @@ Partial Public Class frmForm133_27D
                             DTNewRec.Item("CertificateID") = CertID
 
                             DTNewRec.Item("AmountPaid") = Val(IIf(IsDBNull(oRs2.Item("AmountPaid")) = True, 0, oRs2.Item("AmountPaid")))
-                            DTNewRec.Item("NatureOfPayment") = SectionDescription(Microsoft.VisualBasic.Left(IIf(IsDBNull(oRs2.Item("ReturnSecCode")) = True, "", oRs2.Item("ReturnSecCode")), 1))
-                            DTNewRec.Item("SectionCode") = Microsoft.VisualBasic.Left(IIf(IsDBNull(oRs2.Item("ReturnSecCode")) = True, "", oRs2.Item("ReturnSecCode")), 1)
+                            DTNewRec.Item("NatureOfPayment") = SectionDescription(Microsoft.VisualBasic.Left(IIf(IsDBNull(oRs2.Item("ReturnSecCode")) = True, "", oRs2.Item("ReturnSecCode")), 4))
+                            DTNewRec.Item("SectionCode") = Microsoft.VisualBasic.Left(IIf(IsDBNull(oRs2.Item("ReturnSecCode")) = True, "", oRs2.Item("ReturnSecCode")), 4)
                             DTNewRec.Item("DateOfPayment") = IIf(IsDBNull(oRs2.Item("PaymentDate")) = True, "", oRs2.Item("PaymentDate"))
 
                             DTPayments27D.Rows.Add(DTNewRec)
@@ -375,7 +375,7 @@ Partial Public Class frmForm133_27D
                 DeducteeName = IIf(IsDBNull(oRow("PartyName")) = True, "", oRow("PartyName"))
                 DeducteePAN = IIf(IsDBNull(oRow("PartyPAN")) = True, "", oRow("PartyPAN"))
 
-                If OldName <> DeducteeName Then
+                If OldName <> DeducteeName Or SrNo = 1 Then
                     CertID = CertID + 1
                     If SrNo = 1 Then
                         OldCertID = -1
@@ -413,7 +413,7 @@ Partial Public Class frmForm133_27D
                     NtPayDtlNewRec.Item("ReceiptNumber") = txtReceiptNumber.Text
 
                     If blnIsMySql = False Then
-                        sSql = "Select Sum(TotalTDS)as TotalTaxCollected, sum(TotalTDS) As TotalTaxDeposited From [" & sNonSalaryTCSTable & "]  Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter ='" & cboQuarter.Text & "' And ReturnType = '" & IIf(RevisedCerti = True, "Revised", "Original") & "' And isnull(UpdationMode,'') <> 'Delete'" & " And DeducteeName = '" & Replace(DeducteeName, "'", "''") & "'"
+                        sSql = "Select Sum(TotalTDS)as TotalTaxCollected, sum(TotalTDS) As TotalTaxDeposited From [" & sNonSalaryTCSTable & "]  Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter ='" & cboQuarter.Text & "' And ReturnType = '" & IIf(RevisedCerti = True, "Revised", "Original") & "' And isnull(UpdationMode,'') <> 'Delete'" & " And DeducteeName = '" & Replace(DeducteeName, "'", "''") & "' And PAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID')"
                         Dim oRs5 As SqlDataReader
                         oRs5 = Connect.GetReader(sSql)
                         If oRs5.Read = True Then
@@ -423,7 +423,7 @@ Partial Public Class frmForm133_27D
                         End If
                         oRs5.Close()
                     Else
-                        sSql = "Select Sum(TotalTDS)as TotalTaxCollected, sum(TotalTDS) As TotalTaxDeposited From " & sNonSalaryTCSTable & "  Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter ='" & cboQuarter.Text & "' And ReturnType = '" & IIf(RevisedCerti = True, "Revised", "Original") & "' And IFNULL(UpdationMode,'') <> 'Delete'" & " And DeducteeName = '" & Replace(DeducteeName, "'", "''") & "'"
+                        sSql = "Select Sum(TotalTDS)as TotalTaxCollected, sum(TotalTDS) As TotalTaxDeposited From " & sNonSalaryTCSTable & "  Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter ='" & cboQuarter.Text & "' And ReturnType = '" & IIf(RevisedCerti = True, "Revised", "Original") & "' And IFNULL(UpdationMode,'') <> 'Delete'" & " And DeducteeName = '" & Replace(DeducteeName, "'", "''") & "' And PAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID')"
                         Dim oRs5 As MySqlDataReader
                         oRs5 = Connect.GetReaderMysql(sSql)
                         If oRs5.Read = True Then
@@ -440,7 +440,7 @@ Partial Public Class frmForm133_27D
 
                 'Payments Details
                 If blnIsMySql = False Then
-                    sSql = "Select A.AmountPaid, A.ReturnSecCode as SectionCode, A.PaymentDate From [" & sNonSalaryTCSTable & "] A Left Join  (Select AssesseeNo, ReturnType, ChallanID From " & Comp_ChallanTableName & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(RevisedCerti = True, "Revised", "Original") & "'  ) B on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & IIf(RevisedCerti = True, "Revised", "Original") & "' And A.Quarter='" & cboQuarter.Text & "'" & " And DeducteeName = '" & Replace(DeducteeName, "'", "''") & "' And isnull(A.UpdationMode,'') Not IN ('Delete') "
+                    sSql = "Select A.AmountPaid, A.ReturnSecCode as SectionCode, A.PaymentDate From [" & sNonSalaryTCSTable & "] A Left Join  (Select AssesseeNo, ReturnType, ChallanID From " & Comp_ChallanTableName & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(RevisedCerti = True, "Revised", "Original") & "'  ) B on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & IIf(RevisedCerti = True, "Revised", "Original") & "' And A.Quarter='" & cboQuarter.Text & "'" & " And DeducteeName = '" & Replace(DeducteeName, "'", "''") & "' And A.PAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID') And isnull(A.UpdationMode,'') Not IN ('Delete') "
                     Dim oRs2 As SqlDataReader
                     oRs2 = Connect.GetReader(sSql)
                     Do While oRs2.Read = True
@@ -459,7 +459,7 @@ Partial Public Class frmForm133_27D
                     Loop
                     oRs2.Close()
                 Else
-                    sSql = "Select A.AmountPaid, A.ReturnSecCode as SectionCode, A.PaymentDate From " & sNonSalaryTCSTable & " A Left Join  (Select AssesseeNo, ReturnType, ChallanID From " & Comp_ChallanTableName & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(RevisedCerti = True, "Revised", "Original") & "'  ) B on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & IIf(RevisedCerti = True, "Revised", "Original") & "' And A.Quarter='" & cboQuarter.Text & "'" & " And DeducteeName = '" & Replace(DeducteeName, "'", "''") & "' And IFNULL(A.UpdationMode,'') Not IN ('Delete') "
+                    sSql = "Select A.AmountPaid, A.ReturnSecCode as SectionCode, A.PaymentDate From " & sNonSalaryTCSTable & " A Left Join  (Select AssesseeNo, ReturnType, ChallanID From " & Comp_ChallanTableName & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(RevisedCerti = True, "Revised", "Original") & "'  ) B on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.ReturnType = '" & IIf(RevisedCerti = True, "Revised", "Original") & "' And A.Quarter='" & cboQuarter.Text & "'" & " And DeducteeName = '" & Replace(DeducteeName, "'", "''") & "' And A.PAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID') And IFNULL(A.UpdationMode,'') Not IN ('Delete') "
                     Dim oRs2 As MySqlDataReader
                     oRs2 = Connect.GetReaderMysql(sSql)
                     Do While oRs2.Read = True
@@ -481,7 +481,7 @@ Partial Public Class frmForm133_27D
 
                 'Annexure II
                 If blnIsMySql = False Then
-                    sSql = "Select A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDS) as TotalTaxDeposited  From [" & sNonSalaryTCSTable & "] A Left Join  (Select AssesseeNo,  ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo From " & Comp_ChallanTableName & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(RevisedCerti = True, "Revised", "Original") & "'  And Upper( Left(ModeOfDeposite,1) ) = 'B' ) B on A.AssesseeNo = B.AssesseeNo And  A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID Where A.AssesseeNo =" & lblAssesseeNo.Text & " And  isnull(A.UpdationMode,'') Not IN ('Delete') " & " And A.ReturnType = '" & IIf(RevisedCerti = True, "Revised", "Original") & "' " & " And A.Quarter ='" & cboQuarter.Text & "'" & " And Trim(DeducteeName) = '" & Replace(DeducteeName, "'", "''") & "' Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo"
+                    sSql = "Select A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDS) as TotalTaxDeposited  From [" & sNonSalaryTCSTable & "] A Left Join  (Select AssesseeNo,  ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo From " & Comp_ChallanTableName & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(RevisedCerti = True, "Revised", "Original") & "'  And Upper( Left(ModeOfDeposite,1) ) = 'B' ) B on A.AssesseeNo = B.AssesseeNo And  A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID Where A.AssesseeNo =" & lblAssesseeNo.Text & " And  isnull(A.UpdationMode,'') Not IN ('Delete') " & " And A.ReturnType = '" & IIf(RevisedCerti = True, "Revised", "Original") & "' " & " And A.Quarter ='" & cboQuarter.Text & "'" & " And Trim(DeducteeName) = '" & Replace(DeducteeName, "'", "''") & "' And A.PAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID') Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo"
                     Dim oRs3 As SqlDataReader
                     oRs3 = Connect.GetReader(sSql)
                     Do While oRs3.Read = True
@@ -502,7 +502,7 @@ Partial Public Class frmForm133_27D
                     Loop
                     oRs3.Close()
                 Else
-                    sSql = "Select A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDS) as TotalTaxDeposited  From " & sNonSalaryTCSTable & " A Left Join  (Select AssesseeNo,  ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo From " & Comp_ChallanTableName & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(RevisedCerti = True, "Revised", "Original") & "'  And Upper( Left(ModeOfDeposite,1) ) = 'B' ) B on A.AssesseeNo = B.AssesseeNo And  A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID Where A.AssesseeNo =" & lblAssesseeNo.Text & " And  IFNULL(A.UpdationMode,'') Not IN ('Delete') " & " And A.ReturnType = '" & IIf(RevisedCerti = True, "Revised", "Original") & "' " & " And A.Quarter ='" & cboQuarter.Text & "'" & " And Trim(DeducteeName) = '" & Replace(DeducteeName, "'", "''") & "' Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo"
+                    sSql = "Select A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDS) as TotalTaxDeposited  From " & sNonSalaryTCSTable & " A Left Join  (Select AssesseeNo,  ReturnType, ChallanID, BSRCode, DateOfDeposit, ChallanNo From " & Comp_ChallanTableName & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(RevisedCerti = True, "Revised", "Original") & "'  And Upper( Left(ModeOfDeposite,1) ) = 'B' ) B on A.AssesseeNo = B.AssesseeNo And  A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID Where A.AssesseeNo =" & lblAssesseeNo.Text & " And  IFNULL(A.UpdationMode,'') Not IN ('Delete') " & " And A.ReturnType = '" & IIf(RevisedCerti = True, "Revised", "Original") & "' " & " And A.Quarter ='" & cboQuarter.Text & "'" & " And Trim(DeducteeName) = '" & Replace(DeducteeName, "'", "''") & "' And A.PAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID') Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo"
                     Dim oRs3 As MySqlDataReader
                     oRs3 = Connect.GetReaderMysql(sSql)
                     Do While oRs3.Read = True
@@ -525,7 +525,7 @@ Partial Public Class frmForm133_27D
                 End If
 
                 If blnIsMySql = False Then
-                    sSql = "Select A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDS) as TotalTaxDeposited  From [" & sNonSalaryTCSTable & "] A Left Join  (Select AssesseeNo, BSRCode, DateOfDeposit, ChallanID,ReturnType, ChallanNo From " & Comp_ChallanTableName & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(RevisedCerti = True, "Revised", "Original") & "'  And ( Upper( Left(ModeOfDeposite,1) ) = 'C' Or ModeOfDeposite IS NULL or Upper( ModeOfDeposite ) = ''  )) B on A.AssesseeNo = B.AssesseeNo and  A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID Where A.AssesseeNo =" & lblAssesseeNo.Text & " And isnull(A.UpdationMode,'') Not IN ('Delete') " & " And A.ReturnType = '" & IIf(RevisedCerti = True, "Revised", "Original") & "' " & " And A.Quarter ='" & cboQuarter.Text & "' " & " And Trim(DeducteeName) = '" & Replace(DeducteeName, "'", "''") & "' Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo"
+                    sSql = "Select A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDS) as TotalTaxDeposited  From [" & sNonSalaryTCSTable & "] A Left Join  (Select AssesseeNo, BSRCode, DateOfDeposit, ChallanID,ReturnType, ChallanNo From " & Comp_ChallanTableName & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(RevisedCerti = True, "Revised", "Original") & "'  And ( Upper( Left(ModeOfDeposite,1) ) = 'C' Or ModeOfDeposite IS NULL or Upper( ModeOfDeposite ) = ''  )) B on A.AssesseeNo = B.AssesseeNo and  A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID Where A.AssesseeNo =" & lblAssesseeNo.Text & " And isnull(A.UpdationMode,'') Not IN ('Delete') " & " And A.ReturnType = '" & IIf(RevisedCerti = True, "Revised", "Original") & "' " & " And A.Quarter ='" & cboQuarter.Text & "' " & " And Trim(DeducteeName) = '" & Replace(DeducteeName, "'", "''") & "' And A.PAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID') Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo"
                     Dim oRs4 As SqlDataReader
                     oRs4 = Connect.GetReader(sSql)
                     Do While oRs4.Read = True
@@ -546,7 +546,7 @@ Partial Public Class frmForm133_27D
                     Loop
                     oRs4.Close()
                 Else
-                    sSql = "Select A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDS) as TotalTaxDeposited  From " & sNonSalaryTCSTable & " A Left Join  (Select AssesseeNo, BSRCode, DateOfDeposit, ChallanID,ReturnType, ChallanNo From " & Comp_ChallanTableName & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(RevisedCerti = True, "Revised", "Original") & "'  And ( Upper( Left(ModeOfDeposite,1) ) = 'C' Or ModeOfDeposite IS NULL or Upper( ModeOfDeposite ) = ''  )) B on A.AssesseeNo = B.AssesseeNo and  A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID Where A.AssesseeNo =" & lblAssesseeNo.Text & " And IFNULL(A.UpdationMode,'') Not IN ('Delete') " & " And A.ReturnType = '" & IIf(RevisedCerti = True, "Revised", "Original") & "' " & " And A.Quarter ='" & cboQuarter.Text & "' " & " And Trim(DeducteeName) = '" & Replace(DeducteeName, "'", "''") & "' Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo"
+                    sSql = "Select A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo, sum(A.TotalTDS) as TotalTaxDeposited  From " & sNonSalaryTCSTable & " A Left Join  (Select AssesseeNo, BSRCode, DateOfDeposit, ChallanID,ReturnType, ChallanNo From " & Comp_ChallanTableName & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(RevisedCerti = True, "Revised", "Original") & "'  And ( Upper( Left(ModeOfDeposite,1) ) = 'C' Or ModeOfDeposite IS NULL or Upper( ModeOfDeposite ) = ''  )) B on A.AssesseeNo = B.AssesseeNo and  A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID Where A.AssesseeNo =" & lblAssesseeNo.Text & " And IFNULL(A.UpdationMode,'') Not IN ('Delete') " & " And A.ReturnType = '" & IIf(RevisedCerti = True, "Revised", "Original") & "' " & " And A.Quarter ='" & cboQuarter.Text & "' " & " And Trim(DeducteeName) = '" & Replace(DeducteeName, "'", "''") & "' And A.PAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID') Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo"
                     Dim oRs4 As MySqlDataReader
                     oRs4 = Connect.GetReaderMysql(sSql)
                     Do While oRs4.Read = True
