@@ -453,7 +453,7 @@ Partial Public Class frmForm123_12BABulk
         Dim strTempFileName As String
         Dim intCnt As Long
         If Not Directory.Exists(txtExportPath.Text) Then
-            MsgBox("Path does not exists. Please give correct Path", MsgBoxStyle.Information + MsgBoxStyle.Critical, MsgBoxStyle.OkOnly)
+            MsgBox("Path does not exists. Please give correct Path", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly)
             Me.Cursor = Cursors.Default
             Exit Sub
         End If
@@ -475,6 +475,9 @@ Partial Public Class frmForm123_12BABulk
             strTempFileName = Replace(strTempFileName, "'", " ")
             strTempFileName = Replace(strTempFileName, ")", " ")
             strTempFileName = Replace(strTempFileName, ":", " ")
+            For Each invalidChar As Char In System.IO.Path.GetInvalidFileNameChars()
+                strTempFileName = strTempFileName.Replace(invalidChar, " "c)
+            Next
             If chkBulkExport.Checked = True Then
                 BulkExportWordtoPdf(strTempFileName, txtExportPath.Text)
             Else
