@@ -64,7 +64,7 @@ Partial Public Class frmForm123_12BABulk
             End If
         End If
 
-        If frmAssesseeIndex.mskPIN.Text <> "" Or frmAssesseeIndex.mskPIN.Text <> "______" Then
+        If frmAssesseeIndex.mskPIN.Text <> "" And frmAssesseeIndex.mskPIN.Text <> "______" Then
             If txtEmployerAddress.Text = "" Then
                 txtEmployerAddress.Text = frmAssesseeIndex.txtCity.Text + "," + frmAssesseeIndex.txtDistrict.Text + ", Pin-" + frmAssesseeIndex.mskPIN.Text
             Else
