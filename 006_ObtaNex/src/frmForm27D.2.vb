@@ -115,7 +115,7 @@ Partial Public Class frmForm27D
                 txtDeductorAddress.Text = txtDeductorAddress.Text & ", " & frmAssesseeIndex.txtArea.Text
             End If
         End If
-        If frmAssesseeIndex.mskPIN.Text <> "" Or frmAssesseeIndex.mskPIN.Text <> "______" Then
+        If frmAssesseeIndex.mskPIN.Text <> "" And frmAssesseeIndex.mskPIN.Text <> "______" Then
             If txtDeductorAddress.Text = "" Then
                 ' City and district are joined by a comma with no space, followed by ", Pin-" and
                 ' the PIN text.
