@@ -448,7 +448,7 @@ L1:
 
         Dim FilePath As New FolderBrowserDialog
 
-        FilePath.ShowDialog()
+        If FilePath.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         txtPath.Text = FilePath.SelectedPath
 
