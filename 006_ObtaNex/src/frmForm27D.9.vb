@@ -49,7 +49,7 @@ Partial Public Class frmForm27D
 
         ' This folder is used both for the exported PDFs and, later, as the source for signing.
         If Directory.Exists(txtPath.Text) = False Then
-            MsgBox("Path does not exists. Please give correct Path", MsgBoxStyle.Information + MsgBoxStyle.Critical, MsgBoxStyle.OkOnly)
+            MsgBox("Path does not exists. Please give correct Path", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly)
             GoTo ExitProc
         End If
 
@@ -87,15 +87,18 @@ Partial Public Class frmForm27D
             pmCrystalMargin.topMargin = Val(txtTop.Text) * 56.7
             Report.ReportToView.PrintOptions.ApplyPageMargins(pmCrystalMargin)
 
-            ' The file name is quarter, number, name and PAN. Only ( * / ' ) are replaced by
-            ' spaces. Example: "A/B (X)" becomes "A B  X ". Two entries with the same four values
-            ' produce the same file name.
+            ' The file name is quarter, number, name and PAN. ( * / ' ) and any character not
+            ' allowed in a file name are replaced by spaces. Example: "A/B (X)" becomes "A B  X ".
+            ' Two entries with the same four values produce the same file name.
             strCertificateName = cboQuarter.Text & " - " & txtAutoNumber.Text & " - " & txtDeducteeName.Text & " - " & txtDeducteePAN.Text
             strCertificateName = Replace(strCertificateName, "(", " ")
             strCertificateName = Replace(strCertificateName, "*", " ")
             strCertificateName = Replace(strCertificateName, "/", " ")
             strCertificateName = Replace(strCertificateName, "'", " ")
             strCertificateName = Replace(strCertificateName, ")", " ")
+            For Each invalidChar As Char In System.IO.Path.GetInvalidFileNameChars()
+                strCertificateName = strCertificateName.Replace(invalidChar, " "c)
+            Next
 
             Report.ReportToView.ExportToDisk(CrystalDecisions.Shared.ExportFormatType.PortableDocFormat, txtPath.Text & "\" & strCertificateName & ".pdf")
 
@@ -156,6 +159,7 @@ ErrFill:
         Dim bolCertFound As Boolean = True
 
         Dim collection As X509Certificate2Collection = store.Certificates.Find(X509FindType.FindByIssuerName, "", True)
+        store.Close()
 
 
         If collection.Count = 0 Then
@@ -249,6 +253,7 @@ ErrFill:
         Dim watermarkLeft As Single
         Dim watermarkTop As Single
 
+        Dim fout As FileStream = Nothing
         Dim objReader As New PdfReader(CertificateToSign)
 
         Dim noOfPages As Integer = objReader.NumberOfPages
@@ -258,7 +263,7 @@ ErrFill:
 
                 ' The numbered name drops the last four characters of SignedCertificate, so the
                 ' output name is expected to end in a four-character extension such as ".pdf".
-                Dim fout As New FileStream(SignedCertificate.Substring(0, SignedCertificate.Length - 4) & i.ToString & ".pdf", FileMode.OpenOrCreate, FileAccess.Write)
+                fout = New FileStream(SignedCertificate.Substring(0, SignedCertificate.Length - 4) & i.ToString & ".pdf", FileMode.Create, FileAccess.Write)
 
                 If strPasswordToSet <> "" Then
                     ' Append mode (True) adds each new signature as an incremental revision, which
@@ -334,7 +339,7 @@ ErrFill:
                 ' This custom text replaces the default description in the visible signature.
                 objSignatureAppearance.Layer2Text = GetCustomSignature(cert, SignatureReason, SignatureLocation)
 
-                Dim CertSigner As IExternalSignature = New X509Certificate2Signature(cert, "SHA-1")
+                Dim CertSigner As IExternalSignature = New X509Certificate2Signature(cert, "SHA-256")
 
                 MakeSignature.SignDetached(objSignatureAppearance, CertSigner, objIChainCertificate, Nothing, Nothing, Nothing, 0, CryptoStandard.CMS)
 
@@ -349,7 +354,7 @@ ErrFill:
                 ' Without SignatureAllPages, only the last page gets a signature, and it is
                 ' written straight to SignedCertificate.
                 If i = noOfPages Then
-                    Dim fout As New FileStream(SignedCertificate, FileMode.OpenOrCreate, FileAccess.Write)
+                    fout = New FileStream(SignedCertificate, FileMode.Create, FileAccess.Write)
 
                     If strPasswordToSet <> "" Then
                         objPdfStamper = PdfStamper.CreateSignature(objReader, fout, "\"c, Nothing, False)
@@ -412,7 +417,7 @@ ErrFill:
                     objSignatureAppearance.SetVisibleSignature(New iTextSharp.text.Rectangle(pageWidth - 200.0F - _markLeft, _markTop, pageWidth - 200.0F - _markLeft + 200.0F, _markTop + 25.0F), i, Nothing)
                     objSignatureAppearance.Layer2Text = GetCustomSignature(cert, SignatureReason, SignatureLocation)
 
-                    Dim CertSigner As IExternalSignature = New X509Certificate2Signature(cert, "SHA-1")
+                    Dim CertSigner As IExternalSignature = New X509Certificate2Signature(cert, "SHA-256")
 
                     MakeSignature.SignDetached(objSignatureAppearance, CertSigner, objIChainCertificate, Nothing, Nothing, Nothing, 0, CryptoStandard.CMS)
 
@@ -487,7 +492,11 @@ ExitFunc:
 ErrHand:
         CreateSignatureAllPages = False
         Call MsgBox(Err.Description, MsgBoxStyle.Information)
-        Resume ExitFunc
+        Resume ErrCleanup
+ErrCleanup:
+        On Error Resume Next
+        If Not objReader Is Nothing Then objReader.Close()
+        If Not fout Is Nothing Then fout.Close()
 
     End Function
 
