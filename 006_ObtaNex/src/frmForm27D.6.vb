@@ -114,6 +114,7 @@ Partial Public Class frmForm27D
                 PAN = Trim(IIf(IsDBNull(DR27DMst("PartyPAN")), "", DR27DMst("PartyPAN")))
 
 
+                If LastPAN = PAN Then Continue For
                 If LastPAN <> PAN Then
                     CertID = CertID + 1
 
@@ -431,7 +432,7 @@ Partial Public Class frmForm27D
                 DR27DMst = DTE.Rows(ReadCount)
                 PartyName = IIf(IsDBNull(DR27DMst("PartyName")), "", DR27DMst("PartyName"))
                 PAN = IIf(IsDBNull(DR27DMst("PartyPAN")), "", DR27DMst("PartyPAN"))
-                If LastProcessed <> PartyName Then
+                If LastProcessed <> PartyName Or Counter = 1 Then
                     CertID = CertID + 1
                     If Counter = 1 Then LastCertID = -1
                 End If
@@ -469,7 +470,7 @@ Partial Public Class frmForm27D
                                     " From [" & TCS_NonSalaryTCSTransaction & "] " & _
                                     " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter ='" & cboQuarter.Text & "'" & _
                                     " And ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' And isnull(UpdationMode,'') <> 'Delete'" & _
-                                    " And DeducteeName = '" & Replace(PartyName, "'", "''") & "'"
+                                    " And DeducteeName = '" & Replace(PartyName, "'", "''") & "' And PAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID')"
 
 
                         Dim dsfrm1 As SqlDataReader = Connect.GetReader(Sql)
@@ -484,7 +485,7 @@ Partial Public Class frmForm27D
                                     " From " & TCS_NonSalaryTCSTransaction & " " & _
                                     " Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter ='" & cboQuarter.Text & "'" & _
                                     " And ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' And IFNULL(UpdationMode,'') <> 'Delete'" & _
-                                    " And DeducteeName = '" & Replace(PartyName, "'", "''") & "'"
+                                    " And DeducteeName = '" & Replace(PartyName, "'", "''") & "' And PAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID')"
 
 
                         Dim dsfrm1 As MySqlDataReader = Connect.GetReaderMysql(Sql)
@@ -509,7 +510,7 @@ Partial Public Class frmForm27D
                           " And A.TagedChallanID = B.ChallanID" & _
                           " Where A.AssesseeNo =" & lblAssesseeNo.Text & _
                           " And A.ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' And A.Quarter='" & cboQuarter.Text & "'" & _
-                          " And DeducteeName = '" & Replace(PartyName, "'", "''") & "'" & _
+                          " And DeducteeName = '" & Replace(PartyName, "'", "''") & "' And A.PAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID')" & _
                           " And isnull(A.UpdationMode,'') Not IN ('Delete') "
                     Dim dsfrm2 As SqlDataReader = Connect.GetReader(Sql)
                     Do While dsfrm2.Read
@@ -533,7 +534,7 @@ Partial Public Class frmForm27D
                           " And A.TagedChallanID = B.ChallanID" & _
                           " Where A.AssesseeNo =" & lblAssesseeNo.Text & _
                           " And A.ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' And A.Quarter='" & cboQuarter.Text & "'" & _
-                          " And DeducteeName = '" & Replace(PartyName, "'", "''") & "'" & _
+                          " And DeducteeName = '" & Replace(PartyName, "'", "''") & "' And A.PAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID')" & _
                           " And IFNULL(A.UpdationMode,'') Not IN ('Delete') "
                     Dim dsfrm2 As MySqlDataReader = Connect.GetReaderMysql(Sql)
                     Do While dsfrm2.Read
@@ -561,7 +562,7 @@ Partial Public Class frmForm27D
                           " And  isnull(A.UpdationMode,'') Not IN ('Delete') " & _
                           " And A.ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' " & _
                           " And A.Quarter ='" & cboQuarter.Text & "'" & _
-                          " And Trim(DeducteeName) = '" & Replace(PartyName, "'", "''") & "'" & _
+                          " And Trim(DeducteeName) = '" & Replace(PartyName, "'", "''") & "' And A.PAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID')" & _
                           " Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo"
 
                     Dim dsfrm4 As SqlDataReader = Connect.GetReader(Sql)
@@ -573,9 +574,9 @@ Partial Public Class frmForm27D
                             DR27DAnnexure1("Quarter") = "Quarter-" & Microsoft.VisualBasic.Right(cboQuarter.Text, 1)
                             DR27DAnnexure1("CertificateID") = CertID
                             DR27DAnnexure1("TotalTaxDeposited") = Val(IIf(IsDBNull(dsfrm4("TotalTaxDeposited")), 0, dsfrm4("TotalTaxDeposited")))
-                            DR27DAnnexure1("BankBranchCode") = IIf(IsDBNull(dsfrm4("BSRCode")), "", dsfrm4("BSRCode"))
+                            DR27DAnnexure1("ReceiptNoOf24G") = IIf(IsDBNull(dsfrm4("BSRCode")), "", dsfrm4("BSRCode"))
                             DR27DAnnexure1("DateOfDeposit") = IIf(IsDBNull(dsfrm4("DateOfDeposit")), "", dsfrm4("DateOfDeposit"))
-                            DR27DAnnexure1("ChallanSerialNo") = IIf(IsDBNull(dsfrm4("ChallanNo")), "", dsfrm4("ChallanNo"))
+                            DR27DAnnexure1("DDOSequenceNo") = IIf(IsDBNull(dsfrm4("ChallanNo")), "", dsfrm4("ChallanNo"))
                             DT27DAnnexure1.Rows.Add(DR27DAnnexure1)
                         End If
                     Loop
@@ -591,7 +592,7 @@ Partial Public Class frmForm27D
                          " And  IFNULL(A.UpdationMode,'') Not IN ('Delete') " & _
                          " And A.ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' " & _
                          " And A.Quarter ='" & cboQuarter.Text & "'" & _
-                         " And Trim(DeducteeName) = '" & Replace(PartyName, "'", "''") & "'" & _
+                         " And Trim(DeducteeName) = '" & Replace(PartyName, "'", "''") & "' And A.PAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID')" & _
                          " Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo"
 
                     Dim dsfrm4 As MySqlDataReader = Connect.GetReaderMysql(Sql)
@@ -603,9 +604,9 @@ Partial Public Class frmForm27D
                             DR27DAnnexure1("Quarter") = "Quarter-" & Microsoft.VisualBasic.Right(cboQuarter.Text, 1)
                             DR27DAnnexure1("CertificateID") = CertID
                             DR27DAnnexure1("TotalTaxDeposited") = Val(IIf(IsDBNull(dsfrm4("TotalTaxDeposited")), 0, dsfrm4("TotalTaxDeposited")))
-                            DR27DAnnexure1("BankBranchCode") = IIf(IsDBNull(dsfrm4("BSRCode")), "", dsfrm4("BSRCode"))
+                            DR27DAnnexure1("ReceiptNoOf24G") = IIf(IsDBNull(dsfrm4("BSRCode")), "", dsfrm4("BSRCode"))
                             DR27DAnnexure1("DateOfDeposit") = IIf(IsDBNull(dsfrm4("DateOfDeposit")), "", dsfrm4("DateOfDeposit"))
-                            DR27DAnnexure1("ChallanSerialNo") = IIf(IsDBNull(dsfrm4("ChallanNo")), "", dsfrm4("ChallanNo"))
+                            DR27DAnnexure1("DDOSequenceNo") = IIf(IsDBNull(dsfrm4("ChallanNo")), "", dsfrm4("ChallanNo"))
                             DT27DAnnexure1.Rows.Add(DR27DAnnexure1)
                         End If
                     Loop
@@ -624,7 +625,7 @@ Partial Public Class frmForm27D
                           " And isnull(A.UpdationMode,'') Not IN ('Delete') " & _
                           " And A.ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' " & _
                           " And A.Quarter ='" & cboQuarter.Text & "' " & _
-                          " And Trim(DeducteeName) = '" & Replace(PartyName, "'", "''") & "'" & _
+                          " And Trim(DeducteeName) = '" & Replace(PartyName, "'", "''") & "' And A.PAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID')" & _
                           " Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo"
 
                     Dim dsfrm4 As SqlDataReader = Connect.GetReader(Sql)
@@ -656,7 +657,7 @@ Partial Public Class frmForm27D
                         " And IFNULL(A.UpdationMode,'') Not IN ('Delete') " & _
                         " And A.ReturnType = '" & IIf(blnRevised, "Revised", "Original") & "' " & _
                         " And A.Quarter ='" & cboQuarter.Text & "' " & _
-                        " And Trim(DeducteeName) = '" & Replace(PartyName, "'", "''") & "'" & _
+                        " And Trim(DeducteeName) = '" & Replace(PartyName, "'", "''") & "' And A.PAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID')" & _
                         " Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo"
 
                     Dim dsfrm4 As MySqlDataReader = Connect.GetReaderMysql(Sql)
