@@ -473,7 +473,7 @@ Partial Public Class frmForm27D
                 PartyPAN = IIf(IsDBNull(drNew("PartyPAN")), "", drNew("PartyPAN"))
 
                 'Certificate No. Increments
-                If oldPartyName <> PartyName Then
+                If oldPartyName <> PartyName Or lngAutoCertificateNo = 1 Then
                     ' In this pass the grouping key is the name, since the PAN is blank or a
                     ' placeholder. Rows for one name with different placeholder PANs share one
                     ' certificate, which carries the first PAN value read.
@@ -516,10 +516,11 @@ Partial Public Class frmForm27D
 
                     rowForm27D("ReceiptNumber") = txtReceiptNumber.Text
 
-                    ' Here the totals and the child queries below match on PartyName, not PAN.
+                    ' Here the totals and the child queries below match on PartyName, among the rows
+                    ' without a valid PAN.
                     strQuery = "Select Sum(TotalTDS)as TotalTaxCollected, sum(TotalTDS) As TotalTaxDeposited" _
                         & " From " & strFile27D & "  Where AssesseeNo = " & lblAssesseeNo.Text & " And Quarter = '" & cboQuarter.Text & "'  And ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "' And COALESCE(UpdationMode,'') <> 'Delete'" _
-                        & " And DeducteeName = '" & Replace(PartyName, "'", "''") & "'"
+                        & " And DeducteeName = '" & Replace(PartyName, "'", "''") & "' And PAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID')"
                     If blnIsMySql = False Then
                         rsMain = Connect.GetReader(strQuery)
                         If rsMain.Read = True Then
@@ -548,7 +549,7 @@ Partial Public Class frmForm27D
                         & " From " & strFile27D & " A Left Join " _
                         & " (Select AssesseeNo, ReturnType, ChallanID From " & strChallanFile27D & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "'  ) B" _
                         & " on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID" _
-                        & " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter = '" & cboQuarter.Text & "' And A.ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "' And DeducteeName = '" & Replace(PartyName, "'", "''") & "' And COALESCE(A.UpdationMode,'') Not IN ('Delete') "
+                        & " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter = '" & cboQuarter.Text & "' And A.ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "' And DeducteeName = '" & Replace(PartyName, "'", "''") & "' And A.PAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID') And COALESCE(A.UpdationMode,'') Not IN ('Delete') "
                     If blnIsMySql = False Then
                         rsPayDetails = Connect.GetReader(strQuery)
                         ' Every row is added in this pass, including those without a debit date,
@@ -587,7 +588,7 @@ Partial Public Class frmForm27D
                          & " From " & strFile27D & " A Left Join " _
                          & " (Select AssesseeNo, ReturnType, BSRCode,ChallanID, DateOfDeposit, ChallanNo From " & strChallanFile27D & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "'  And Upper(Left(ModeOfDeposite,1)) = 'B'  ) B" _
                          & " on A.AssesseeNo = B.AssesseeNo  and A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID" _
-                         & " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter = '" & cboQuarter.Text & "' And COALESCE(A.UpdationMode,'') Not IN ('Delete')  And A.ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "' And DeducteeName = '" & Replace(PartyName, "'", "''") & "' Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo"
+                         & " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter = '" & cboQuarter.Text & "' And COALESCE(A.UpdationMode,'') Not IN ('Delete')  And A.ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "' And DeducteeName = '" & Replace(PartyName, "'", "''") & "' And A.PAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID') Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo"
 
                     If blnIsMySql = False Then
                         rsAnxII = Connect.GetReader(strQuery)
@@ -629,7 +630,7 @@ Partial Public Class frmForm27D
                          & " From " & strFile27D & " A Left Join " _
                          & " (Select AssesseeNo, ReturnType, BSRCode, ChallanID, DateOfDeposit, ChallanNo From " & strChallanFile27D & " Where AssesseeNo =" & lblAssesseeNo.Text & " And ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "'  And (Upper(Left(ModeOfDeposite,1)) = 'C' or ModeOfDeposite IS NULL or Upper(ModeOfDeposite) = '' ) ) B" _
                          & " on A.AssesseeNo = B.AssesseeNo  and A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID" _
-                         & " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter = '" & cboQuarter.Text & "' And COALESCE(A.UpdationMode,'') Not IN ('Delete')  And A.ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "' And DeducteeName = '" & Replace(PartyName, "'", "''") & "' Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo"
+                         & " Where A.AssesseeNo =" & lblAssesseeNo.Text & " And A.Quarter = '" & cboQuarter.Text & "' And COALESCE(A.UpdationMode,'') Not IN ('Delete')  And A.ReturnType = '" & IIf(blnIsRevised, "Revised", "Original") & "' And DeducteeName = '" & Replace(PartyName, "'", "''") & "' And A.PAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID') Group By A.TagedChallanID ,  B.BSRCode, B.DateOfDeposit , B.ChallanNo"
                     If blnIsMySql = False Then
                         rsAnxI = Connect.GetReader(strQuery)
                         While rsAnxI.Read = True
