@@ -107,6 +107,25 @@ Public Class Form131Tests
         QuarterCertificate(no, "Form27DToolStripMenuItem", "frmForm133_27D", "radCorporate", "TDS_Form27D", "BUYER ONE", "AAAPB1234B")
     End Sub
 
+    ' A Form 133 certificate typed in by hand (Others) and saved is stored with its collectee.
+    <Fact>
+    Public Sub Form133_ManualCertificate_Saved()
+        Dim no = Steps.Selected()
+        Sql("Delete From TDS_Form27D Where AssesseeNo=" & no & " And DeducteePAN='AAAPB5678B'")
+        Ui.Messages.Clear()
+        Ui.Run(Sub()
+                   Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form27DToolStripMenuItem").PerformClick()
+                   Dim f = Deductor.Child("frmForm133_27D")
+                   Ctl(Of RadioButton)(f, "radManual").Checked = True
+                   Ctl(Of Button)(f, "btnGenerateCertificate").PerformClick()
+                   Ctl(Of TextBox)(f, "txtDeducteeName").Text = "BUYER TWO"
+                   Ctl(Of TextBox)(f, "txtDeducteePAN").Text = "AAAPB5678B"
+                   Ctl(Of Button)(f, "btnSave").PerformClick()
+               End Sub)
+        Assert.True("BUYER TWO|Others" = CStr(Sql("Select Concat(DeducteeName, '|', CertificateGeneratedFrom) From TDS_Form27D Where AssesseeNo=" & no & " And DeducteePAN='AAAPB5678B'")), String.Join(" | ", Ui.Messages))
+        Deductor.CloseChildren()
+    End Sub
+
     Private Shared Sub QuarterCertificate(no As Long, menuItem As String, formName As String, route As String, certificates As String,
                                           name As String, pan As String)
         Ui.Messages.Clear()
