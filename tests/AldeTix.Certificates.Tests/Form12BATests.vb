@@ -67,6 +67,22 @@ Public Class Form12BATests
         Deductor.CloseChildren()
     End Sub
 
+    ' A payroll file imported through Import Tab Delimited File, whose last line is a note with
+    ' no tab after the employees, brings in its employees.
+    <Fact>
+    Public Sub Statement_ImportedFromPayrollFileEndingInANote()
+        Dim no = Steps.Selected()
+        Steps.SaveAs = Path.Combine(OutDir, "payroll12ba.txt")
+        File.WriteAllLines(Steps.SaveAs, Enumerable.Repeat("Heading", 7).Concat({"EMPLOYEE SEVEN" & vbTab & "AAAPS7777S", "End of list"}))
+        Ui.Messages.Clear()
+        Ui.Run(Sub()
+                   Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form12BAToolStripMenuItem").PerformClick()
+                   Ctl(Of Button)(Deductor.Child("frmForm123_12BABulk"), "btnImportTabDelimitedFile").PerformClick()
+               End Sub)
+        Assert.Equal("EMPLOYEE SEVEN", CStr(Sql("Select EmployeeName From TDS_Form123_12BABulkMaster Where AssesseeNo=" & no & " And PAN='AAAPS7777S'")))
+        Deductor.CloseChildren()
+    End Sub
+
     ' Filled from Form 138(24Q) Q4: the employee's year as its salary annexure saved it.
     <Fact>
     Public Sub Statement_FilledFrom24Q()

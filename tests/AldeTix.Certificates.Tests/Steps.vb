@@ -29,10 +29,10 @@ Public Module Steps
     End Function
     Private hooked As Boolean
 
-    ''' <summary>A save dialog gets the file SaveAs names; an input box is left empty (its default).</summary>
+    ''' <summary>A save or open dialog gets the file SaveAs names; an input box is left empty (its default).</summary>
     Private Function Answer(f As Form) As Boolean
         Dim all = Controls(f).ToList()
-        Dim save = all.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Save")
+        Dim save = all.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Save" OrElse b.Text.Replace("&", "") = "Open")
         If save IsNot Nothing AndAlso SaveAs IsNot Nothing Then
             For Each c In all.OfType(Of ComboBox)().Where(Function(x) x.DropDownStyle = ComboBoxStyle.DropDown AndAlso x.GetType() Is GetType(ComboBox))
                 c.Text = SaveAs
