@@ -65,9 +65,11 @@ L1:
         dr("AssesseeNo") = Val(lblAssesseeNo.Text)
         dr("AY") = cboAY.Text
         dr("ChallanNo") = "281"
-        ' Dates are stored as dd/MM/yyyy text. A blank or invalid masked date leaves the column as
-        ' it was: the old value when editing, or unset on a new row.
-        If IsDate(mskChallanDate.Text) Then dr("ChallanDate") = CDate(mskChallanDate.Text).ToString("dd/MM/yyyy")
+        ' The challan date is read day first and stored as a date, whatever the machine's date
+        ' order. A blank or invalid date leaves the column as it was: the old value when editing,
+        ' or unset on a new row.
+        Dim dtChallanDate As Date
+        If Date.TryParseExact(mskChallanDate.Text, "d/M/yyyy", System.Globalization.CultureInfo.CurrentCulture, System.Globalization.DateTimeStyles.None, dtChallanDate) Then dr("ChallanDate") = dtChallanDate
         dr("InstallmentNo") = 0
         dr("MajorHead") = IIf(radCompany.Checked = True, "0020", "0021")
         ' This stores the first four characters of the nature text. btnEPaymentWeb_Click and the
