@@ -223,11 +223,11 @@ L15:
         ' fees, whatever was stored before.
         dr.Item("ChallanNo") = "282"
 
-        ' Dates are stored as dd/MM/yyyy text and read back with IsDate/CDate, which parse by the
-        ' current culture. The round trip only holds where that culture reads day first. A blank
-        ' or invalid date leaves the stored column unchanged.
-        If IsDate(mskChallanDate.Text) Then
-            dr.Item("ChallanDate") = CDate(mskChallanDate.Text).ToString("dd/MM/yyyy")
+        ' The challan date is read day first and stored as a date, whatever the machine's date
+        ' order. A blank or invalid date leaves the stored column unchanged.
+        Dim dtChallanDate As Date
+        If Date.TryParseExact(mskChallanDate.Text, "d/M/yyyy", System.Globalization.CultureInfo.CurrentCulture, System.Globalization.DateTimeStyles.None, dtChallanDate) Then
+            dr.Item("ChallanDate") = dtChallanDate
         End If
 
         dr.Item("InstallmentNo") = Val(txtInstallmentNo.Text)
