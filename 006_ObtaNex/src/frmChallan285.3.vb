@@ -111,9 +111,11 @@ L1:
         ' These fixed values are written for every slip saved from this form, on insert and on
         ' update alike.
         newR("ChallanNo") = "285"
-        ' Dates are stored as dd/MM/yyyy text. A blank or invalid mask leaves the column as it
-        ' was, keeping the previous date on update.
-        If IsDate(mskChallanDate.Text) Then newR("ChallanDate") = CDate(mskChallanDate.Text).ToString("dd/MM/yyyy")
+        ' The challan date is read day first and stored as a date, whatever the machine's date
+        ' order. A blank or invalid mask leaves the column as it was, keeping the previous date on
+        ' update.
+        Dim dtChallanDate As Date
+        If Date.TryParseExact(mskChallanDate.Text, "d/M/yyyy", System.Globalization.CultureInfo.CurrentCulture, System.Globalization.DateTimeStyles.None, dtChallanDate) Then newR("ChallanDate") = dtChallanDate
         newR("InstallmentNo") = 0
         newR("MajorHead") = "0045"
         newR("NatureOfPayment") = "Equalisation Levy"
