@@ -28,7 +28,8 @@ Partial Public Class frmChallan286
         row("AssesseeNo") = Val(lblAssesseeNo.Text)
         row("AY") = cboAY.Text
         row("ChallanNo") = "286"
-        If IsDate(mskChallanDate.Text) Then row("ChallanDate") = CDate(mskChallanDate.Text).ToString("dd/MM/yyyy")
+        Dim dtChallanDate As Date
+        If Date.TryParseExact(mskChallanDate.Text, "d/M/yyyy", System.Globalization.CultureInfo.CurrentCulture, System.Globalization.DateTimeStyles.None, dtChallanDate) Then row("ChallanDate") = dtChallanDate
         row("IncomeTax") = Val(txtIncomeTax.Text)
         row("Surcharge") = Val(txtSurcharge.Text)
         row("Penalty") = Val(txtPenalty.Text)
