@@ -133,11 +133,12 @@ Err_Renamed:
         oRow("AY") = Me.cboAY.Text
         oRow("ChallanNo") = "287"
 
-        ' A date is written only when its mask parses as a date. Otherwise an existing row keeps
-        ' its previous value, and a new row keeps the column default. Dates are stored as
-        ' dd/MM/yyyy text.
-        If IsDate(Me.mskChallanDate.Text) Then
-            oRow("ChallanDate") = CDate(Me.mskChallanDate.Text).ToString("dd/MM/yyyy")
+        ' A date is written only when its mask parses as a day-first date. Otherwise an existing
+        ' row keeps its previous value, and a new row keeps the column default. It is stored as a
+        ' date, whatever the machine's date order.
+        Dim dtChallanDate As Date
+        If Date.TryParseExact(Me.mskChallanDate.Text, "d/M/yyyy", System.Globalization.CultureInfo.CurrentCulture, System.Globalization.DateTimeStyles.None, dtChallanDate) Then
+            oRow("ChallanDate") = dtChallanDate
         End If
         If Me.chkAppliedForPAN.Checked = True Then
             oRow("AppliedForPAN") = 1
