@@ -341,6 +341,10 @@ L1:
             AddUpdateMargin("Challan282", Val(txtLeft.Text), Val(txtTop.Text))
             blnMarginChange = False
         End If
+        If ReportToView IsNot Nothing Then
+            ReportToView.Close()
+            ReportToView.Dispose()
+        End If
         ReportToView = Nothing
         ReportToView = New ReportDocument
         ReportToView.Load(Application.StartupPath & "\Reports\Challan282.rpt")
