@@ -207,6 +207,10 @@ Partial Public Class frmChallan285
 
         ' The report is rebuilt on every preview so that no field set in a previous run carries
         ' over.
+        If Report.ReportToView IsNot Nothing Then
+            Report.ReportToView.Close()
+            Report.ReportToView.Dispose()
+        End If
         Report.ReportToView = Nothing
         Report.ReportToView = New ReportDocument
         Report.ReportToView.Load(System.Windows.Forms.Application.StartupPath & "\Reports\Challan285.rpt", OpenReportMethod.OpenReportByDefault)
