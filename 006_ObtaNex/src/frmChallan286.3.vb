@@ -370,6 +370,10 @@ L1:
         ' A fresh ReportDocument is used on every preview so that no values from an earlier fill
         ' carry over. Populate286 must run after Load, because it writes into the loaded report's
         ' text objects.
+        If ReportToView IsNot Nothing Then
+            ReportToView.Close()
+            ReportToView.Dispose()
+        End If
         ReportToView = Nothing
         ReportToView = New ReportDocument
         ReportToView.Load(Application.StartupPath & "\Reports\Challan286.rpt", OpenReportMethod.OpenReportByDefault)
