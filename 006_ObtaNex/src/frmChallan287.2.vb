@@ -254,6 +254,10 @@ Err_Renamed:
             Call AddUpdateMargin(strReportName, Val(txtLeft.Text), Val(txtTop.Text))
             blnMarginChange = False
         End If
+        If ReportToView IsNot Nothing Then
+            ReportToView.Close()
+            ReportToView.Dispose()
+        End If
         ReportToView = Nothing
         ' A new ReportDocument is made on each preview, so earlier data or options do not carry
         ' over.
