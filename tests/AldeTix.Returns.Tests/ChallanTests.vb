@@ -37,6 +37,30 @@ Public Class ChallanTests
     End Sub
 
     <Fact>
+    Public Sub Challan280_OnAMonthFirstMachineSavesTheDayFirstDateTyped()
+        Dim no = Deductor.Selected()
+        Sql("Delete From TDS_Challan Where AssesseeNo=" & no)
+        Deductor.CloseChildren()
+        Ui.Run(Sub()
+                   ' A machine whose regional date order is month first; the box still reads day first.
+                   Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+                   Try
+                       Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "ChallansToolStripMenuItem").PerformClick()
+                       Dim f = DefaultForm("frmChallan280")
+                       Ctl(Of Button)(f, "btnNew").PerformClick()
+                       Ctl(Of ComboBox)(f, "cboAY").SelectedIndex = 0
+                       Ctl(Of TextBox)(f, "txtIncomeTax").Text = "10000"
+                       Ctl(Of MaskedTextBox)(f, "mskChallanDate").Text = "25/06/2026"
+                       Ctl(Of Button)(f, "btnSave").PerformClick()
+                   Finally
+                       Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-IN")
+                   End Try
+               End Sub)
+        Assert.Equal("25/06/2026", CStr(Sql("Select IfNull(Date_Format(ChallanDate, '%d/%m/%Y'), '') From TDS_Challan Where AssesseeNo=" & no)))
+        Deductor.CloseChildren()
+    End Sub
+
+    <Fact>
     Public Sub Challan281_NewSavePrintDelete()
         Dim no = Deductor.Selected()
         Sql("Delete From TDS_Challan Where AssesseeNo=" & no)
