@@ -61,6 +61,29 @@ Public Class ChallanTests
     End Sub
 
     <Fact>
+    Public Sub BankMaster_ABlankRowLeftBetweenBanksIsNotSaved()
+        Deductor.Selected()
+        Dim last = CLng(Sql("Select IfNull(Max(ID), 0) From TDS_ChallanBankMaster"))
+        Ui.Messages.Clear()
+        Ui.Run(Sub()
+                   Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "ChallansToolStripMenuItem").PerformClick()
+                   Ctl(Of Button)(DefaultForm("frmChallan280"), "btnBankMaster").PerformClick()
+                   Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(DefaultForm("frmBankMaster"), "sprBank_Sheet1")
+                   ' The row after the saved banks is left blank; the bank is typed in the next one.
+                   Dim row = sheet.NonEmptyRowCount + 1
+                   sheet.Cells(row, 1).Text = "TEST BANK PUNE"
+                   sheet.Cells(row, 2).Text = "0510308"
+                   Ctl(Of Button)(DefaultForm("frmBankMaster"), "btnSave").PerformClick()
+                   DefaultForm("frmBankMaster").Close()
+               End Sub)
+        Dim added = CLng(Sql("Select Count(*) From TDS_ChallanBankMaster Where ID>" & last))
+        Sql("Delete From TDS_ChallanBankMaster Where ID>" & last)
+        Assert.Equal({"Saved Successfully"}, Ui.Messages)
+        Assert.Equal(1L, added)
+        Deductor.CloseChildren()
+    End Sub
+
+    <Fact>
     Public Sub Challan281_NewSavePrintDelete()
         Dim no = Deductor.Selected()
         Sql("Delete From TDS_Challan Where AssesseeNo=" & no)
