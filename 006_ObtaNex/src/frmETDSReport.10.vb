@@ -198,12 +198,12 @@ Partial Public Class frmETDSReport
 
                     rowFile = ""
                     For kk2 = 0 To RS.Columns.Count - 1
-                        If rowFile = "" Then
-                            ' Values are joined with commas exactly as ToString renders them. A
-                            ' null field becomes an empty cell.
-                            rowFile = RS.Rows(kk1).ItemArray(kk2).ToString
+                        If kk2 = 0 Then
+                            ' Values are joined with commas, a value holding a comma or quote
+                            ' in quotes. A null field becomes an empty cell.
+                            rowFile = CsvField(RS.Rows(kk1).ItemArray(kk2))
                         Else
-                            rowFile = rowFile & "," & RS.Rows(kk1).ItemArray(kk2).ToString
+                            rowFile = rowFile & "," & CsvField(RS.Rows(kk1).ItemArray(kk2))
                         End If
                     Next
                     objWriter.WriteLine(rowFile)
@@ -221,10 +221,10 @@ Partial Public Class frmETDSReport
 
                     rowFile = ""
                     For kk2 = 0 To RS1.Columns.Count - 1
-                        If rowFile = "" Then
-                            rowFile = RS1.Rows(kk1).ItemArray(kk2).ToString
+                        If kk2 = 0 Then
+                            rowFile = CsvField(RS1.Rows(kk1).ItemArray(kk2))
                         Else
-                            rowFile = rowFile & "," & RS1.Rows(kk1).ItemArray(kk2).ToString
+                            rowFile = rowFile & "," & CsvField(RS1.Rows(kk1).ItemArray(kk2))
                         End If
                     Next
                     objWriter.WriteLine(rowFile)
@@ -238,10 +238,10 @@ Partial Public Class frmETDSReport
 
                     rowFile = ""
                     For kk2 = 0 To RS2.Columns.Count - 1
-                        If rowFile = "" Then
-                            rowFile = RS2.Rows(kk1).ItemArray(kk2).ToString
+                        If kk2 = 0 Then
+                            rowFile = CsvField(RS2.Rows(kk1).ItemArray(kk2))
                         Else
-                            rowFile = rowFile & "," & RS2.Rows(kk1).ItemArray(kk2).ToString
+                            rowFile = rowFile & "," & CsvField(RS2.Rows(kk1).ItemArray(kk2))
                         End If
                     Next
                     objWriter.WriteLine(rowFile)
@@ -256,10 +256,10 @@ Partial Public Class frmETDSReport
 
                     rowFile = ""
                     For kk2 = 0 To RS3.Columns.Count - 1
-                        If rowFile = "" Then
-                            rowFile = RS3.Rows(kk1).ItemArray(kk2).ToString
+                        If kk2 = 0 Then
+                            rowFile = CsvField(RS3.Rows(kk1).ItemArray(kk2))
                         Else
-                            rowFile = rowFile & "," & RS3.Rows(kk1).ItemArray(kk2).ToString
+                            rowFile = rowFile & "," & CsvField(RS3.Rows(kk1).ItemArray(kk2))
                         End If
                     Next
                     objWriter.WriteLine(rowFile)
@@ -274,5 +274,13 @@ Partial Public Class frmETDSReport
 
 
     End Sub
+
+    Private Function CsvField(value As Object) As String
+        Dim s As String = value.ToString()
+        If s.IndexOfAny(New Char() {","c, """"c, ControlChars.Cr, ControlChars.Lf}) >= 0 Then
+            Return """" & s.Replace("""", """""") & """"
+        End If
+        Return s
+    End Function
 
 End Class
