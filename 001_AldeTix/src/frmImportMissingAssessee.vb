@@ -361,9 +361,9 @@ Public Class frmImportMissingAssessee
                     drAssessee("TaxPayerPassword") = IIf(IsDBNull(tblAssesseeOld.Rows(lngCnt)("TRACESTaxPayerPassword")), "", tblAssesseeOld.Rows(lngCnt)("TRACESTaxPayerPassword")).ToString.Trim
                 End If
 
-                ' From here until the handler is reset after the loop, errors are skipped instead
-                ' of jumping to L5. A failed Add leaves that client out and the loop carries on.
-                On Error Resume Next
+                ' Any error here or in later clients goes to L5, which shows a message, and the
+                ' collected rows are not saved.
+                On Error GoTo L5
                 tblAssesseeNew.Rows.Add(drAssessee)
 
             End If
@@ -531,7 +531,7 @@ Public Class frmImportMissingAssessee
 
                 ' AY is compared as text, which orders correctly only for four-digit years.
                 ' Returns before AY 2014 are left behind.
-                lstrSQL = "Select * From TDS Return Details Where AssesseeNo=" & lngOldAssesseeNo.ToString & " And AY >= '2014'"
+                lstrSQL = "Select * From [TDS Return Details] Where AssesseeNo=" & lngOldAssesseeNo.ToString & " And AY >= '2014'"
 
                 olecmdold = New OleDbCommand(lstrSQL, cnTPForms)
                 ' The reader is opened before the existence test so that the Close below always
