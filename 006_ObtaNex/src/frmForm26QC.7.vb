@@ -16,6 +16,7 @@ Partial Public Class frmForm26QC
             strWebbrowser = "Chrome"
         End If
         Dim wdriver As New DriverForAutomation(strWebbrowser)
+        Try
         wdriver.Navigate("https://onlineservices.tin.egov-nsdl.com/etaxnew/tdsnontds.jsp")
         ' Polls the address while keeping the form responsive. An empty Url ends the whole fill at
         ' once.
@@ -93,7 +94,7 @@ Partial Public Class frmForm26QC
         wdriver.PerformXPathSendKey("//*[@id='p_Add_Line1']", txtPropertyFlat.Text)
         wdriver.PerformXPathSendKey("//*[@id='div_p_Add_Line3_error']/div/input", txtPropertyRoad.Text)
         wdriver.PerformXPathSendKey("//*[@id='div_p_Add_Line5_error']/div/input", txtPropertyCity.Text)
-        wdriver.PerformXPathSendKey("//*[@id='div_p_Add_State_error']/div/select", cboPropertyState.Text)
+        wdriver.PerformDropdownselectByTextByXPath("//*[@id='div_p_Add_State_error']/div/select", cboPropertyState.Text)
         wdriver.PerformXPathSendKey("//*[@id='div_p_Add_PIN_error']/div/input", txtPropertyPIN.Text)
         wdriver.PerformsendKeysById("period_tenancy", txtPeriodofTenancy.Text)
         wdriver.PerformsendKeysById("total_value_rent", txtRentPayable.Text)
@@ -162,7 +163,9 @@ Partial Public Class frmForm26QC
         wdriver.PerformXPathSendKey("//*[@id='div_TDS_amt_error']/div/div/input", txtTDS.Text)
         wdriver.PerformXPathSendKey("//*[@id='div_interest_error']/div/input", txtInterest.Text)
         wdriver.PerformXPathSendKey("//*[@id='div_fee_error']/div/input", txtFee.Text)
+        Finally
         wdriver.DisposeForDriver(strWebbrowser)
+        End Try
     End Sub
 
 
