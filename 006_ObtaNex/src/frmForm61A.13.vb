@@ -25,8 +25,11 @@ Partial Public Class frmForm61A
 
     Private Sub sprTranDetail_ClipboardPasting(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.ClipboardPastingEventArgs) Handles sprTranDetail.ClipboardPasting
         blnForm61ATransactionChange = True
-        ' The paste event gives no row, so the active row is the one tagged.
-        sprTranDetail_Sheet1.Cells(sprTranDetail_Sheet1.ActiveRowIndex, 0).Tag = "1"
+        ' The paste event gives no row, so every row of the pasted block, from the active row
+        ' down, is tagged.
+        For r As Integer = sprTranDetail_Sheet1.ActiveRowIndex To Math.Min(sprTranDetail_Sheet1.ActiveRowIndex + Split(Clipboard.GetText().TrimEnd(ControlChars.Cr, ControlChars.Lf), vbLf).Length, sprTranDetail_Sheet1.RowCount) - 1
+            sprTranDetail_Sheet1.Cells(r, 0).Tag = "1"
+        Next
     End Sub
 
     Private Sub sprTranDetail_ComboCloseUp(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.EditorNotifyEventArgs) Handles sprTranDetail.ComboCloseUp
