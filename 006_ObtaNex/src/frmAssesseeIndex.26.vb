@@ -508,6 +508,18 @@ Partial Public Class frmAssesseeIndex
             ' The empty month asks whether the assessee has any 24G row for the year. The twelve
             ' month queries below run only when it does.
             If Check24GDataExist(strTableName, "") Then
+                lbl24GApr.Text = ""
+                lbl24GMay.Text = ""
+                lbl24GJun.Text = ""
+                lbl24GJul.Text = ""
+                lbl24GAug.Text = ""
+                lbl24GSep.Text = ""
+                lbl24GOct.Text = ""
+                lbl24GNov.Text = ""
+                lbl24GDec.Text = ""
+                lbl24GJan.Text = ""
+                lbl24GFeb.Text = ""
+                lbl24GMar.Text = ""
                 If Check24GDataExist(strTableName, "Apr") = True Then
                     lbl24GApr.Text = "ü"
                 End If
@@ -578,6 +590,18 @@ Partial Public Class frmAssesseeIndex
         strTableName = "TDS_Form24GRevised"
         If CheckTableExist(strTableName) Then
             If Check24GDataExist(strTableName, "") Then
+                lbl24GRApr.Text = ""
+                lbl24GRMay.Text = ""
+                lbl24GRJun.Text = ""
+                lbl24GRJul.Text = ""
+                lbl24GRAug.Text = ""
+                lbl24GRSep.Text = ""
+                lbl24GROct.Text = ""
+                lbl24GRNov.Text = ""
+                lbl24GRDec.Text = ""
+                lbl24GRJan.Text = ""
+                lbl24GRFeb.Text = ""
+                lbl24GRMar.Text = ""
                 If Check24GDataExist(strTableName, "Apr") = True Then
                     lbl24GRApr.Text = "ü"
                 End If
