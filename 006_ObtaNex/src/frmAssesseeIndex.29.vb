@@ -320,7 +320,7 @@ err_Handler:
             Exit Sub
         End If
         fileLoadFromTextConsolidateFile = File.OpenText(strFileName)
-        If Microsoft.VisualBasic.Right(dialog.FileName, 4) = ".tds" Then
+        If LCase(Microsoft.VisualBasic.Right(dialog.FileName, 4)) = ".tds" Then
             logTempLoadFromTextConsolidateFile = True
         End If
         ' The scan stops at the first BH line. Lines before it are read only to check FH. The BH
@@ -338,6 +338,7 @@ err_Handler:
                     Case "FH"
                         If ipbuf(3) = "C" Then
                             MsgBox("File selected is not a valid file. Only Original Return Text file or Consolidate File allowed.", MsgBoxStyle.Information)
+                            fileLoadFromTextConsolidateFile.Close()
                             Exit Sub
                         End If
                     Case Else
@@ -345,7 +346,7 @@ err_Handler:
             End If
         End While
         ' Reached only when no BH line exists, so the form is neither filled nor saved.
-        GoTo ResetButtons
+        GoTo exit_Sub
 BatchHead:
         ' Add mode is entered first so the values below fill a new record rather than the current
         ' one.
@@ -484,6 +485,7 @@ ResetButtons:
         MsgBox("Added Successfully", MsgBoxStyle.OkOnly)
 
 exit_Sub:
+        If fileLoadFromTextConsolidateFile IsNot Nothing Then fileLoadFromTextConsolidateFile.Close()
         Exit Sub
 err_Handler:
         MsgBox("Error at frmAssesseeIndex - AddDeductorFromTextConsolidateFile_Click : " & vbCrLf & Err.Description)
