@@ -240,9 +240,7 @@ L3:
         Dim objItem As ListViewItem
         objItem = lstList.SelectedItems(0)
 
-        ' Colour is set before the update. Errors after the next line are ignored, so the colour
-        ' stays even when the update fails.
-        objItem.BackColor = FromArgb(195, 225, 255)
+        ' Colour is set only after the update succeeds; a failed update is reported.
         On Error Resume Next
         Dim cmdDel As New SqlCommand
         Dim SQL As String = "Update [TDS_AssesseeInfo] Set MarkSMS=1 Where AssesseeNo=@AssesseeNo"
@@ -250,6 +248,11 @@ L3:
         ' The row updated is the one held in lnAssesseeNo. objItem is used only for the colour.
         cmdDel.Parameters.AddWithValue("@AssesseeNo", lnAssesseeNo)
         cmdDel.ExecuteNonQuery()
+        If Err.Number = 0 Then
+            objItem.BackColor = FromArgb(195, 225, 255)
+        Else
+            MsgBox("Error at frmAssesseeIndex - MarkSelectedAssesseeForSMS : " & vbCrLf & Err.Description)
+        End If
     End Sub
 
     Private Sub RemoveSMSMarkForSelectedAssesseeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RemoveSMSMarkForSelectedAssesseeToolStripMenuItem.Click
@@ -259,14 +262,18 @@ L3:
         Dim objItem As ListViewItem
         objItem = lstList.SelectedItems(0)
 
-        ' Same pattern as marking: colour first, then an update whose errors are ignored.
-        objItem.BackColor = White
+        ' Same pattern as marking: the colour changes only after the update succeeds.
         On Error Resume Next
         Dim cmdDel As New SqlCommand
         Dim SQL As String = "Update [TDS_AssesseeInfo] Set MarkSMS=0 Where AssesseeNo=@AssesseeNo"
         cmdDel = New SqlCommand(SQL, cnTPTDS)
         cmdDel.Parameters.AddWithValue("@AssesseeNo", lnAssesseeNo)
         cmdDel.ExecuteNonQuery()
+        If Err.Number = 0 Then
+            objItem.BackColor = White
+        Else
+            MsgBox("Error at frmAssesseeIndex - RemoveSMSMarkForSelectedAssessee : " & vbCrLf & Err.Description)
+        End If
     End Sub
 
     Private Sub SendSMSToSelectedAsssesseeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SendSMSToSelectedAsssesseeToolStripMenuItem.Click
@@ -282,8 +289,8 @@ L3:
             If strSMSMobileNumbers = "" Then
                 strSMSMobileNumbers = txtMobile2.Text
             Else
-                ' With both flags set, the second number is appended directly after the first.
-                strSMSMobileNumbers = strSMSMobileNumbers & txtMobile2.Text
+                ' With both flags set, the second number is appended after the first, comma-separated.
+                strSMSMobileNumbers = strSMSMobileNumbers & "," & txtMobile2.Text
             End If
         End If
 
