@@ -446,8 +446,9 @@ Err_:
                         "Where AssesseeNo=" & GalreRen_TDS.lnAssesseeNo.ToString
         Connect.RunSql(strSql)
 
-        ' The row is removed from the list even if the update failed, because errors are ignored
-        ' here.
+        ' RunSql shows its own error and clears it, so the stored flag is read back: the row
+        ' stays in the list when the update did not take.
+        If Val(Connect.Getsqlvalue("Select HideFlag From TDS_AssesseeInfo Where AssesseeNo=" & GalreRen_TDS.lnAssesseeNo.ToString, Nothing)) <> 1 Then Exit Sub
         lstList.Items.Remove(selItem)
     End Sub
 
