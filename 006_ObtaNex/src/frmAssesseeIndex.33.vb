@@ -28,6 +28,7 @@ Partial Public Class frmAssesseeIndex
                 ChromeDriverTmp.StartInfo.Arguments = ""
                 ChromeDriverTmp.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
                 ChromeDriverTmp.Start()
+                ChromeDriverTmp.Dispose()
             End If
 
 
