@@ -509,14 +509,14 @@ Partial Public Class frmAssesseeIndex
     ''' This is the only Leave handler that looks at the content. The others only repaint.
     ''' </summary>
     Private Sub txtTAN_Leave(sender As Object, e As EventArgs) Handles txtTAN.Leave
-        ' CheckTAN decides validity. Only a False result changes the colour, to pink. A valid TAN
-        ' leaves the box with whatever colour it already had, because this handler does not apply
+        ' CheckTAN decides validity. A False result changes the colour to pink; a valid TAN gets
         ' the lavender used by the other fields.
         If TaxPro_TDS.CheckTAN(txtTAN.Text) = False Then
             ' Pink stays until other code repaints the box, so moving focus away from a bad TAN
             ' does not clear the warning.
             txtTAN.BackColor = Color.LightPink
         Else
+            txtTAN.BackColor = Color.FromArgb(242, 236, 255)
         End If
     End Sub
 
