@@ -177,9 +177,9 @@ L1:     MsgBox("Error at frmAssesseeIndex : LoadSubGroup" & vbCrLf & Err.Descrip
     End Sub
 
     Private Sub picSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picSearch.Click
-        ' The menu opens 20 pixels below the top of the search icon, using the offset of the icon
-        ' inside grpSearch.
-        ContextMenuStrip2.Show(grpSearch.Left + picSearch.Left, grpSearch.Top + picSearch.Top + 20)
+        ' The menu opens 20 pixels below the top of the search icon, placed relative to the icon
+        ' itself.
+        ContextMenuStrip2.Show(picSearch, New Point(0, 20))
 
     End Sub
 
