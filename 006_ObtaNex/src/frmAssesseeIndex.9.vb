@@ -118,7 +118,7 @@ Partial Public Class frmAssesseeIndex
 
         If blnAddNew Then ''''''''''''''''''''''''''''''''
 
-            strSQL1 = "Select AssesseeNo from TDS_AssesseeInfo Where Assessee_Name ='" & strFullName.Replace("'", "''") & "' And PAN ='" & txtPAN.Text.Replace("'", "''") & "' And TAN ='" & txtTAN.Text.Replace("'", "''") & "' And Date_of_Birth ='" & mskDOB.Text.Replace("'", "''") & "'"
+            strSQL1 = "Select Max(AssesseeNo) from TDS_AssesseeInfo Where Assessee_Name ='" & strFullName.Replace("'", "''") & "' And PAN ='" & txtPAN.Text.Replace("'", "''") & "' And TAN ='" & txtTAN.Text.Replace("'", "''") & "' And Date_of_Birth ='" & mskDOB.Text.Replace("'", "''") & "'"
 
             lnNewAssesseeNo = Val(Connect.Getsqlvalue(strSQL1, Nothing).ToString)
 
@@ -599,6 +599,7 @@ LogError:
             Me.lstList.SelectedItems.Item(0).EnsureVisible()
             Me.lstList.Focus()
         End If
+        On Error GoTo LogError
         Timer1.Enabled = False
         btnSave.Text = "Save Assessee Info"
         blnAddNew = False
