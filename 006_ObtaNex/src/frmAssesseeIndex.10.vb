@@ -36,11 +36,13 @@ Partial Public Class frmAssesseeIndex
         ' exist never happens.
         If Not sqlRDR.HasRows Then
             sqlRDR.Close()
+            SQLServerConnection.Close()
             CMD = Nothing
             Exit Sub
         End If
 
         sqlRDR.Close()
+        SQLServerConnection.Close()
         CMD = Nothing
 
         Dim TaxProITServerConnection As New SqlConnection(strTaxProITDBConnectionString)
@@ -137,6 +139,7 @@ Partial Public Class frmAssesseeIndex
         da.Update(dt)
         da.Dispose()
         dt.Dispose()
+        TaxProITServerConnection.Close()
 
 Line0:
         Exit Sub
