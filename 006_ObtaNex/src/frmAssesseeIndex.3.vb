@@ -426,9 +426,9 @@ Partial Public Class frmAssesseeIndex
                 End If
             End If
 
+            frmApplicationSetting.radStandard.Text = "GalreRen e-TDS (Free Version)"
             frmApplicationSetting.ShowDialog()
             frmApplicationSetting.BringToFront()
-            frmApplicationSetting.radStandard.Text = "GalreRen e-TDS (Free Version)"
             frmApplicationSetting.radStandard.Checked = True
 
         End If
