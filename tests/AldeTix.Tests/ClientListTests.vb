@@ -60,4 +60,27 @@ Public Class ClientListTests
         Assert.Equal(0, count())
         Assert.Contains("Deleted Successfully", Ui.Messages)
     End Sub
+
+    <Fact>
+    Public Sub ADeductorAddedLikeAnExistingOneGetsItsOwnAuthorityAndSignatureRows()
+        Program.Start()
+        Const samePan As String = "AAAPB1234B"
+        Sql("Delete From TDS_AssesseeInfo Where PAN='" & samePan & "'")
+        Ui.Run(Sub()
+                   Dim list = DefaultForm("frmAssesseeIndex")
+                   Field(Of TextBox)(list, "txtSearch").Text = ""
+                   For Each dscUser In {"FIRSTDSC", "SECONDDSC"}
+                       Field(Of Button)(list, "btnAdd").PerformClick()
+                       Field(Of TextBox)(list, "txtPAN").Text = samePan
+                       Field(Of TextBox)(list, "txtTAN").Text = "MUMB12345B"
+                       Field(Of TextBox)(list, "txtLName").Text = "TWIN TRADERS"
+                       Field(Of ComboBox)(list, "cboStateName").SelectedIndex = 0
+                       Field(Of TextBox)(list, "txtUserID").Text = dscUser
+                       Field(Of Button)(list, "btnSave").PerformClick()
+                   Next
+               End Sub)
+        Dim second = CStr(Sql("Select Max(AssesseeNo) From TDS_AssesseeInfo Where PAN='" & samePan & "'"))
+        Assert.Equal("ANDAMAN AND NICOBAR ISLANDS", CStr(Sql("Select StateName From TDS_TDSAuthority Where AssesseeNo=" & second)))
+        Assert.Equal("SECONDDSC", CStr(Sql("Select UserIDForDSC From TDS_DSC Where AssesseeNo=" & second)))
+    End Sub
 End Class
