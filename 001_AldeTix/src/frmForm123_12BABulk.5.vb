@@ -40,11 +40,11 @@ Partial Public Class frmForm123_12BABulk
             CheckForm123_12BABulkMasterTable()
             CheckForm123_12BABulkDetailsTable()
             'Delete Details
-            strSql = "Delete From TDS_Form123_12BABulkDetails Where AssesseeNo =" & lblAssesseeNo.Text & " and FY='" & txtFY.Text & "' And LinkID IN (Select  LinkId From TDS_Form123_12BABulkMaster Where AssesseeNo =" & lblAssesseeNo.Text & " and FY='" & txtFY.Text & "' )"
+            strSql = "Delete From TDS_Form123_12BABulkDetails Where AssesseeNo =" & lblAssesseeNo.Text & " and FY='" & SqlTextLiteral(txtFY.Text) & "' And LinkID IN (Select  LinkId From TDS_Form123_12BABulkMaster Where AssesseeNo =" & lblAssesseeNo.Text & " and FY='" & SqlTextLiteral(txtFY.Text) & "' )"
             Connect.RunSql(strSql)
 
             'DeleteMaster
-            strSql = "Delete From TDS_Form123_12BABulkMaster Where AssesseeNo =" & lblAssesseeNo.Text & " and FY='" & txtFY.Text & "'"
+            strSql = "Delete From TDS_Form123_12BABulkMaster Where AssesseeNo =" & lblAssesseeNo.Text & " and FY='" & SqlTextLiteral(txtFY.Text) & "'"
             Connect.RunSql(strSql)
             'Fetch data from Transaction Table
             If TaxPro_TDS.blnIsMySql = False Then
@@ -453,7 +453,7 @@ Partial Public Class frmForm123_12BABulk
         Dim strTempFileName As String
         Dim intCnt As Long
         If Not Directory.Exists(txtExportPath.Text) Then
-            MsgBox("Path does not exists. Please give correct Path", MsgBoxStyle.Information + MsgBoxStyle.Critical, MsgBoxStyle.OkOnly)
+            MsgBox("Path does not exists. Please give correct Path", MsgBoxStyle.Critical + MsgBoxStyle.OkOnly)
             Me.Cursor = Cursors.Default
             Exit Sub
         End If
@@ -475,6 +475,9 @@ Partial Public Class frmForm123_12BABulk
             strTempFileName = Replace(strTempFileName, "'", " ")
             strTempFileName = Replace(strTempFileName, ")", " ")
             strTempFileName = Replace(strTempFileName, ":", " ")
+            For Each invalidChar As Char In System.IO.Path.GetInvalidFileNameChars()
+                strTempFileName = strTempFileName.Replace(invalidChar, " "c)
+            Next
             If chkBulkExport.Checked = True Then
                 BulkExportWordtoPdf(strTempFileName, txtExportPath.Text)
             Else
@@ -491,8 +494,7 @@ Partial Public Class frmForm123_12BABulk
     Private Sub btnBrowse_Click(sender As Object, e As EventArgs) Handles btnBrowse.Click
         On Error Resume Next
         Dim fdlg As New FolderBrowserDialog
-        fdlg.ShowDialog()
-        txtExportPath.Text = fdlg.SelectedPath
+        If fdlg.ShowDialog() = DialogResult.OK Then txtExportPath.Text = fdlg.SelectedPath
     End Sub
 
     Private Sub lnkDownloadTemplate_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkDownloadTemplate.LinkClicked

@@ -93,6 +93,77 @@ Public Class Form130Tests
         Deductor.CloseChildren()
     End Sub
 
+    ' With ten manual certificates saved, New proposes number 11, not a repeat of 10.
+    <Fact>
+    Public Sub ManualCertificate_NewAfterTenSaved_ProposesEleven()
+        Dim no = Steps.Selected()
+        Sql("Delete From TDS_TRACES_Certificate_Info_16 Where AssesseeNo=" & no & " And FormType='16New-Manual'")
+        Dim proposed = Ui.Run(Function()
+                                  Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form16FY1819ToolStripMenuItem7").PerformClick()
+                                  Dim f = Deductor.Child("frmForm130_16")
+                                  Ctl(Of RadioButton)(f, "radManual").Checked = True
+                                  Ctl(Of Button)(f, "btnNew").PerformClick()
+                                  Dim first = Ctl(Of TextBox)(f, "txtCertificateNo").Text
+                                  Dim prefix = first.Substring(0, first.Length - 1)
+                                  For n = 1 To 10
+                                      If n > 1 Then Ctl(Of Button)(f, "btnNew").PerformClick()
+                                      Ctl(Of TextBox)(f, "txtEmployeeName").Text = "NUMBERED EMPLOYEE " & n
+                                      Ctl(Of TextBox)(f, "txtEmployeePAN").Text = "AAAPN123" & (n Mod 10) & "N"
+                                      Ctl(Of Button)(f, "btnSave").PerformClick()
+                                  Next
+                                  Ctl(Of Button)(f, "btnNew").PerformClick()
+                                  Return prefix & "|" & Ctl(Of TextBox)(f, "txtCertificateNo").Text
+                              End Function)
+        Dim parts = proposed.Split("|"c)
+        Assert.Equal(parts(0) & "11", parts(1))
+        Deductor.CloseChildren()
+    End Sub
+
+    ' A section 10 allowance typed without its section number is saved with its amount.
+    <Fact>
+    Public Sub ManualCertificate_Section10AllowanceSaved()
+        Dim no = Steps.Selected()
+        Dim certNo As String = Nothing
+        Ui.Run(Sub()
+                   Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form16FY1819ToolStripMenuItem7").PerformClick()
+                   Dim f = Deductor.Child("frmForm130_16")
+                   Ctl(Of RadioButton)(f, "radManual").Checked = True
+                   Ctl(Of Button)(f, "btnNew").PerformClick()
+                   Ctl(Of TextBox)(f, "txtEmployeeName").Text = "ALLOWANCE EMPLOYEE"
+                   Ctl(Of TextBox)(f, "txtEmployeePAN").Text = "AAAPL1234L"
+                   Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprSection10_Sheet1")
+                   sheet.Cells(0, 2).Text = "Children education allowance"
+                   sheet.Cells(0, 3).Value = 2400
+                   Ctl(Of Button)(f, "btnSave").PerformClick()
+                   certNo = Ctl(Of TextBox)(f, "txtCertificateNo").Text
+               End Sub)
+        Assert.Equal("2400", CStr(Sql("Select Amount From TDS_TRACES_Form16New_OtherDeduction10_Details Where AssesseeNo=" & no & " And CertificateNo='" & certNo & "' And FormType='16New-Manual'")))
+        Deductor.CloseChildren()
+    End Sub
+
+    ' On a database without the certificate table, a manual certificate saved on the form's first
+    ' opening is listed in the register with no error.
+    <Fact>
+    Public Sub ManualCertificate_SavedOnAFreshDatabase_ListedInTheRegister()
+        Steps.Selected()
+        Sql("Drop Table If Exists TDS_TRACES_Certificate_Info_16")
+        Ui.Messages.Clear()
+        Dim register = Ui.Run(Function()
+                                  Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form16FY1819ToolStripMenuItem7").PerformClick()
+                                  Dim f = Deductor.Child("frmForm130_16")
+                                  Ctl(Of RadioButton)(f, "radManual").Checked = True
+                                  Ctl(Of Button)(f, "btnNew").PerformClick()
+                                  Ctl(Of TextBox)(f, "txtEmployeeName").Text = "REGISTER EMPLOYEE"
+                                  Ctl(Of TextBox)(f, "txtEmployeePAN").Text = "AAAPR1234R"
+                                  Ctl(Of Button)(f, "btnSave").PerformClick()
+                                  Ctl(Of RadioButton)(f, "rad24Q").Checked = True
+                                  Ctl(Of RadioButton)(f, "radManual").Checked = True
+                                  Return SheetText(Field(Of FarPoint.Win.Spread.SheetView)(f, "sprRegister_Sheet1"))
+                              End Function)
+        Assert.True(register.Contains("REGISTER EMPLOYEE"), register & " | " & String.Join(" | ", Ui.Messages))
+        Deductor.CloseChildren()
+    End Sub
+
     <Fact>
     Public Sub CertificateFrom24Q_TakesTheAnnexureAndTheQuarterSavedThroughForm138()
         Dim no = Steps.Selected()
@@ -108,6 +179,26 @@ Public Class Form130Tests
         Assert.Equal("7000", CStr(Sql("Select TotalTDSDeducted From TDS_TRACES_Certificate_Info_16 Where AssesseeNo=" & no & " And FormType='16New-24Q' And DeducteePAN='AAAPE1234E'")))
         ' Part B takes the employee's salary from the year's Q4 annexure.
         Assert.Equal("1500000", CStr(Sql("Select SalaryA From TDS_TRACES_Form_16New_PartB Where AssesseeNo=" & no & " And FormType='16New-24Q' And EmployeePAN='AAAPE1234E'")))
+        Deductor.CloseChildren()
+    End Sub
+
+    ' Two employees of one name and no PAN, each saved through the salary annexure, get their
+    ' certificates with no error.
+    <Fact>
+    Public Sub Certificate_TwoEmployeesOfOneNameWithoutPAN_Generated()
+        Dim no = Steps.Selected()
+        Sql("Delete From " & Annual & " Where AssesseeNo=" & no)
+        For Each salary In {600000, 700000}
+            Dim annexure = SalaryReturns.Annexure("EMPLOYEE TWIN", "PANNOTAVBL", salary)
+            Ui.Run(Sub() Ctl(Of Button)(annexure, "btnF5").PerformClick())
+            Deductor.CloseChildren()
+        Next
+        Ui.Messages.Clear()
+        Ui.Run(Sub()
+                   Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form16FY1819ToolStripMenuItem7").PerformClick()
+                   Ctl(Of Button)(Deductor.Child("frmForm130_16"), "btnGenerateCertificate").PerformClick()
+               End Sub)
+        Assert.True(Ui.Messages.SequenceEqual({"This will delete all existing generated certificate for the selected criterion and generate the certificate freshly. Do you want to continue?", "Certificate Generate Successfully"}), String.Join(" | ", Ui.Messages))
         Deductor.CloseChildren()
     End Sub
 

@@ -40,6 +40,64 @@ Public Class Form131Tests
     End Sub
 
     <Fact>
+    Public Sub Form131_FromComputation_NoPANDeducteeOfTheSameName_GetsOwnCertificate()
+        Dim no = Steps.Selected()
+        ' SUPPLIER ONE with its PAN (tax 1000), and a deductee of the same name without one (tax 4000).
+        Returns.Clear(no)
+        Dim f = Returns.Form140(50000)
+        Ui.Run(Sub()
+                   Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprEntry_Sheet1")
+                   sheet.Cells(2, 1).Value = "SUPPLIER ONE"
+                   sheet.Cells(4, 5).Value = "PANNOTAVBL"
+                   sheet.Cells(1, 1).Value = "15/05/2026"
+                   sheet.Cells(0, 1).Value = "15/05/2026"
+                   sheet.Cells(3, 1).Value = "Contractor-94C"
+                   sheet.Cells(4, 1).Value = 20000
+                   sheet.Cells(3, 3).Value = 4000
+                   sheet.Cells(0, 5).Value = 4000
+                   sheet.Cells(6, 3).Value = "Y"
+                   Ctl(Of Button)(f, "btnF5").PerformClick()
+               End Sub)
+        Deductor.CloseChildren()
+        Ui.Messages.Clear()
+        Ui.Run(Sub()
+                   Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form16ASoftwareToolStripMenuItem").PerformClick()
+                   Dim c = Deductor.Child("frmForm131_16A")
+                   Ctl(Of RadioButton)(c, "radCorporate").Checked = True
+                   Ctl(Of ComboBox)(c, "cboQuarter").SelectedIndex = 0
+                   Ctl(Of TextBox)(c, "txtReceiptNumber").Text = "QQRRSSTT"
+                   Ctl(Of Button)(c, "btnGenerateCertificate").PerformClick()
+               End Sub)
+        Assert.True("4000" = CStr(Sql("Select TotalTaxDeducted From TDS_Form16A Where AssesseeNo=" & no & " And CertificateGeneratedFrom='NonSalaryComputation' And DeducteePAN='PANNOTAVBL'")), String.Join(" | ", Ui.Messages))
+        Assert.Equal("1000", CStr(Sql("Select TotalTaxDeducted From TDS_Form16A Where AssesseeNo=" & no & " And CertificateGeneratedFrom='NonSalaryComputation' And DeducteePAN='AAAPS1234S'")))
+        Deductor.CloseChildren()
+    End Sub
+
+    <Fact>
+    Public Sub Form131_Register_SavesCustomNumber()
+        Dim no = Steps.Selected()
+        Returns.Clear(no)
+        Returns.Form140(50000)
+        Deductor.CloseChildren()
+        Ui.Messages.Clear()
+        Ui.Run(Sub()
+                   Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form16ASoftwareToolStripMenuItem").PerformClick()
+                   Dim c = Deductor.Child("frmForm131_16A")
+                   Ctl(Of RadioButton)(c, "rad26Q").Checked = True
+                   Ctl(Of ComboBox)(c, "cboQuarter").SelectedIndex = 0
+                   Ctl(Of TextBox)(c, "txtReceiptNumber").Text = "QQRRSSTT"
+                   Ctl(Of Button)(c, "btnGenerateCertificate").PerformClick()
+                   ' The register lists the quarter again; the user types a number of their own and saves.
+                   Ctl(Of ComboBox)(c, "cboQuarter").SelectedIndex = 1
+                   Ctl(Of ComboBox)(c, "cboQuarter").SelectedIndex = 0
+                   Field(Of FarPoint.Win.Spread.SheetView)(c, "sprRegister_Sheet1").Cells(0, 4).Text = "TDS/16A/0001"
+                   ClickOnPage(Ctl(Of Button)(c, "btnSaveCustomNoAndStatus"))
+               End Sub)
+        Assert.True("TDS/16A/0001" = CStr(Sql("Select CertificateNumber From TDS_Form16A Where AssesseeNo=" & no & " And CertificateGeneratedFrom='26Q'")), String.Join(" | ", Ui.Messages))
+        Deductor.CloseChildren()
+    End Sub
+
+    <Fact>
     Public Sub Form133_GeneratedPreviewedExportedAndRegistered()
         Dim no = Steps.Selected()
         Sql("Delete From TDSForm143_NonSalaryTCSTransaction_2026_2027 Where AssesseeNo=" & no)
@@ -47,6 +105,25 @@ Public Class Form131Tests
         SalaryReturns.Form143(50000)
         Deductor.CloseChildren()
         QuarterCertificate(no, "Form27DToolStripMenuItem", "frmForm133_27D", "radCorporate", "TDS_Form27D", "BUYER ONE", "AAAPB1234B")
+    End Sub
+
+    ' A Form 133 certificate typed in by hand (Others) and saved is stored with its collectee.
+    <Fact>
+    Public Sub Form133_ManualCertificate_Saved()
+        Dim no = Steps.Selected()
+        Sql("Delete From TDS_Form27D Where AssesseeNo=" & no & " And DeducteePAN='AAAPB5678B'")
+        Ui.Messages.Clear()
+        Ui.Run(Sub()
+                   Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form27DToolStripMenuItem").PerformClick()
+                   Dim f = Deductor.Child("frmForm133_27D")
+                   Ctl(Of RadioButton)(f, "radManual").Checked = True
+                   Ctl(Of Button)(f, "btnGenerateCertificate").PerformClick()
+                   Ctl(Of TextBox)(f, "txtDeducteeName").Text = "BUYER TWO"
+                   Ctl(Of TextBox)(f, "txtDeducteePAN").Text = "AAAPB5678B"
+                   Ctl(Of Button)(f, "btnSave").PerformClick()
+               End Sub)
+        Assert.True("BUYER TWO|Others" = CStr(Sql("Select Concat(DeducteeName, '|', CertificateGeneratedFrom) From TDS_Form27D Where AssesseeNo=" & no & " And DeducteePAN='AAAPB5678B'")), String.Join(" | ", Ui.Messages))
+        Deductor.CloseChildren()
     End Sub
 
     Private Shared Sub QuarterCertificate(no As Long, menuItem As String, formName As String, route As String, certificates As String,
