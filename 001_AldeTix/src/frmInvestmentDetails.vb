@@ -720,6 +720,7 @@ L1:
             Else
                 sprOtherBifurcation_Sheet1.RemoveRows(sprOtherBifurcation_Sheet1.ActiveRowIndex, 1)
             End If
+            CalculateOtherDetailsTotal()
         End If
 
 
@@ -743,6 +744,7 @@ L1:
             Else
                 sprDeduction_Sheet1.RemoveRows(sprDeduction_Sheet1.ActiveRowIndex, 1)
             End If
+            CalCulateDeductionTotal()
         End If
 L0:
         Exit Sub
@@ -768,6 +770,7 @@ L1:
             Else
                 sprInvestment_Sheet1.RemoveRows(sprInvestment_Sheet1.ActiveRowIndex, 1)
             End If
+            CalculateInvestmentTotal()
         End If
 L0:
         Exit Sub
