@@ -17,6 +17,11 @@ Public Class frmLetterOfAuthority
 	''' </summary>
 	Dim blnMarginChange As Boolean
 	
+	''' <summary>
+	''' This is set by SaveLetterOfAuthority only when the row has been written.
+	''' </summary>
+	Dim blnSaved As Boolean
+	
 	Private Sub PopulateLOAPreview()
 		' Any SetCrText failure is skipped, so one field missing from the report does not stop the
 		' remaining fields. ReportToView must already be loaded before this is called.
@@ -129,6 +134,7 @@ L1:
 		Dim objDataRow As DataRow
 		Dim blnChecked As Boolean
 		blnChecked = False
+		blnSaved = False
 		
 		CheckDatabaseConnection()
 		
@@ -174,6 +180,7 @@ L1:
 
         objDataTable.Rows.Add(objDataRow)
         Connect.UpdateDataSet(strSQL, objDataTable)
+        blnSaved = objDataTable.GetChanges() Is Nothing
 
 L0:
         Exit Sub
@@ -365,11 +372,11 @@ L1:
 
     Private Sub btnSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnSave.Click
         btnSave.Enabled = False
-        ' SaveLetterOfAuthority shows its own error message and returns nothing, so the success
-        ' message follows every call. The button is disabled while the save runs.
+        ' SaveLetterOfAuthority shows its own error message and sets blnSaved only when the row
+        ' is written, so the success message follows only a completed save. The button is disabled while the save runs.
         SaveLetterOfAuthority()
         btnSave.Enabled = True
-        MsgBox("Data Saved Successfully")
+        If blnSaved Then MsgBox("Data Saved Successfully")
     End Sub
 
     Private Sub btnPreview_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnPreview.Click
