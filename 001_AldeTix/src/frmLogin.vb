@@ -120,7 +120,7 @@ L1:
 
         Datarow("SMSHostName") = Me.txtHostName.Text
         Datarow("SMSUserID") = Me.txtUserID.Text
-        Datarow("SMSPassword") = Me.txtPassword.Text
+        Datarow("SMSPassword") = IIf(Me.chkRememberPwd.Checked = True, Me.txtPassword.Text, "")
         Datarow("RememberUserID") = Val(IIf(Me.chkRememberUserID.Checked = True, 1, 0))
         Datarow("RememberPassword") = Val(IIf(Me.chkRememberPwd.Checked = True, 1, 0))
 
@@ -178,6 +178,9 @@ L1:
         Me.frLogin.Visible = True
 L0:
         Me.Cursor = Cursors.Default
+        On Error Resume Next
+        If Not objReadResponse Is Nothing Then objReadResponse.Close()
+        If Not objWResponse Is Nothing Then objWResponse.Close()
         Exit Sub
 L1:
         MsgBox("Error at  frmLogin - btnSubmitPwdChange_Click" & Err.Description, MsgBoxStyle.OkOnly)
@@ -208,7 +211,7 @@ L1:
 
         Me.Cursor = Cursors.WaitCursor
 
-        strURLToSend = "http://" & strSMSHostName & "/sms.aspx?ID=" & _
+        strURLToSend = "http://" & Me.txtHostName.Text & "/sms.aspx?ID=" & _
                 System.Web.HttpUtility.UrlEncode(txtUserID.Text) & "&Pwd=" & System.Web.HttpUtility.UrlEncode(txtPassword.Text)
         objUri = New Uri(strURLToSend)
         objWRequest = WebRequest.Create(objUri)
@@ -226,6 +229,9 @@ L1:
 
 L0:
         Me.Cursor = Cursors.Default
+        On Error Resume Next
+        If Not objReadResponse Is Nothing Then objReadResponse.Close()
+        If Not objWResponse Is Nothing Then objWResponse.Close()
         Exit Sub
 L1:
         MsgBox("Error at frmLogin - btnCheckBalance_Click :" & Err.Description, MsgBoxStyle.OkOnly)
