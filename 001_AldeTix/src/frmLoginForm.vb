@@ -27,15 +27,7 @@ Public Class frmLoginForm
                 txtPassword.Focus()
             End If
         Else
-            If txtUserName.Text = "GalreRen" And (txtPassword.Text = "GalreRen#") Then
-                strAppLoginUserName = "Admin"
-                strAccessLevel = "Admin"
-                blnDeletePermission = True
-                strDeletePassword = ""
-                blnLoginSuccess = True
-
-                Me.Close()
-            ElseIf txtUserName.Text = "Admin" And txtPassword.Text = "admin" Then
+            If txtUserName.Text = "Admin" And txtPassword.Text = "admin" Then
                 strAppLoginUserName = "Admin"
                 strAccessLevel = "Admin"
                 blnDeletePermission = True
