@@ -11,6 +11,7 @@ Public Class frmLoginTraces
     End Property
     Public IsLoginSuccess As Boolean = False
     Public TAToken As String = ""
+    Private _captchaStream As MemoryStream = Nothing
 
     Sub New()
         InitializeComponent()
@@ -33,7 +34,11 @@ Public Class frmLoginTraces
         Cursor = Cursors.WaitCursor
         txtCaptchaID.Text = ""
         txtCaptcha.Text = ""
+        Dim oldImage As Image = picCaptcha.Image
         picCaptcha.Image = Nothing
+        If oldImage IsNot Nothing Then oldImage.Dispose()
+        If _captchaStream IsNot Nothing Then _captchaStream.Dispose()
+        _captchaStream = Nothing
 
         Dim lCaptchaRes As New TxnRespWObj(Of LCaptchaRes)
         Try
@@ -46,6 +51,7 @@ Public Class frmLoginTraces
                 txtCaptchaID.Text = lCaptchaRes.RespObj.id
                 qwb = Convert.FromBase64String(lCaptchaRes.RespObj.image)
                 lms = New MemoryStream(qwb)
+                _captchaStream = lms
                 ' The stream is kept open because Image.FromStream needs it for as long as the
                 ' image is used.
                 picCaptcha.Image = Image.FromStream(lms)
