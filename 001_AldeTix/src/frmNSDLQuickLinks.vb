@@ -71,6 +71,8 @@ Public Class frmNSDLQuickLinks
                     Application.DoEvents()
                 End While
             End If
+            Application.DoEvents()
+            System.Threading.Thread.Sleep(100)
         End While
 
         ' Focus and blur around each assignment fire the page's focus and blur handlers, which
@@ -143,6 +145,8 @@ ERR1:
                     Application.DoEvents()
                 End While
             End If
+            Application.DoEvents()
+            System.Threading.Thread.Sleep(100)
         End While
         ' Only the TAN is filled in. The rest of the enquiry is left for the user.
         IE.Document.Forms("DownloadOptions").elements("tanNumber").focus()
@@ -198,6 +202,8 @@ ERR1:
                     Application.DoEvents()
                 End While
             End If
+            Application.DoEvents()
+            System.Threading.Thread.Sleep(100)
         End While
 
         ' The PAN is upper-cased.
