@@ -135,8 +135,8 @@ Partial Public Class frmOnlineUpload
     ''' <summary>
     ''' Runs the whole e-filing session in one browser: log in with the TAN, wait for the dashboard,
     ''' open the forms page, then fill either a 15G/15H declaration or a TDS statement upload. Each
-    ''' wait loop returns early if the browser is closed or its URL is empty, and that return skips
-    ''' DisposeForDriver at the end.
+    ''' wait loop returns early if the browser is closed or its URL is empty; DisposeForDriver still
+    ''' runs at the end.
     ''' </summary>
     Private Sub OnlineUploadByChrome()
 
@@ -145,6 +145,7 @@ Partial Public Class frmOnlineUpload
             strWebbrowser = "Chrome"
         End If
         Dim objGenerateCSI As New DriverForAutomation(strWebbrowser)
+        Try
 
         objGenerateCSI.Navigate("https://eportal.incometax.gov.in/iec/foservices/#/login")
         Application.DoEvents()
@@ -259,14 +260,14 @@ Partial Public Class frmOnlineUpload
             Thread.Sleep(500)
             objGenerateCSI.ClickByXpath("/html/body/app-root/div[1]/div[4]/app-dashboard/app-file-income-tax-forms/app-select-form-details/div[3]/div[1]/form/mat-card/div[3]/div/div/mat-form-field/div/div[1]/div[3]/mat-select/div/div[2]") 'Select Financial Year
             Thread.Sleep(500)
-            ' Maps the year combo index to a 1-based option. SelectedIndex 0 and 1 both click
-            ' option 1, and index n from 2 to 10 clicks option n. Index -1 also reaches option 1
-            ' through i = 1. An index above 10 clicks nothing.
+            ' Maps the year combo index to a 1-based option. Index n from 0 to 10 clicks
+            ' option n + 1. Index -1 also reaches option 1 through i = 1. An index above 10
+            ' clicks nothing.
             For i As Short = 0 To 10
                 If (i + cboFY.SelectedIndex) = 0 Then
                     objGenerateCSI.ClickByXpath("/html/body/div[2]/div[2]/div/div/div/mat-option[1]/span")
                 ElseIf i = cboFY.SelectedIndex Then
-                    objGenerateCSI.ClickByXpath("/html/body/div[2]/div[2]/div/div/div/mat-option[" & i.ToString & "]")
+                    objGenerateCSI.ClickByXpath("/html/body/div[2]/div[2]/div/div/div/mat-option[" & (i + 1).ToString & "]")
                 End If
 
             Next i
@@ -414,15 +415,19 @@ Partial Public Class frmOnlineUpload
             objGenerateCSI.ClickByXpath("/html/body/app-root/div[1]/div[4]/app-dashboard/app-file-income-tax-forms/app-formtdsreturns/div[3]/div/div/div[3]/button[1]")
         End If
 
-        ' Reached only when every step above completes without an early return or an error.
-        objGenerateCSI.DisposeForDriver(strWebbrowser)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        Finally
+            ' Runs after the steps above, an early return or an error.
+            objGenerateCSI.DisposeForDriver(strWebbrowser)
+        End Try
 
     End Sub
 
     ''' <summary>
-    ''' With On Error Resume Next, an error inside NSDLLogin or OnlineUploadByChrome ends that call
-    ''' silently. Control then continues after the call, so the rest of the browser sequence is
-    ''' skipped.
+    ''' With On Error Resume Next, an error inside NSDLLogin ends that call silently. Control then
+    ''' continues after the call, so the rest of the browser sequence is skipped. OnlineUploadByChrome
+    ''' shows its own errors in a message.
     ''' </summary>
     Private Sub btnSubmit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSubmit.Click
         On Error Resume Next
