@@ -18,6 +18,8 @@ Imports OpenQA.Selenium
 Partial Public Class frmOnlineUpload
     Inherits System.Windows.Forms.Form
 
+    Private Declare Function SetForegroundWindow Lib "user32" (ByVal hWnd As IntPtr) As Boolean
+
     ''' <summary>
     ''' Opens the online-services login page in a browser, waits for it to load, and fills in the
     ''' login ID from txtUserID.
@@ -85,10 +87,9 @@ NSDLLogin_Retry:
         End While
 
         ie.Document.Forms("logonForm").elements("userid").Value = txtUserID.Text
-        ie.Document.Forms("logonForm").elements("userId").onchange()
+        ie.Document.Forms("logonForm").elements("userid").onchange()
 
-        ie.ZOrder()
-        ie.bringtofront()
+        SetForegroundWindow(New IntPtr(CLng(ie.HWND)))
         Cursor = Cursors.Default
 NSDLLogin_Exit:
         Exit Sub
