@@ -147,6 +147,7 @@ Partial Public Class frmOnlineUpload
         ' force.
         If strWebbrowser = Nothing Then strWebbrowser = "Chrome"
         Dim driver As DriverForAutomation = New DriverForAutomation(strWebbrowser)
+        Try
         driver.Navigate("https://eportal.incometax.gov.in/iec/foservices/#/login")
         Application.DoEvents()
         System.Threading.Thread.Sleep(400)
@@ -216,8 +217,10 @@ Partial Public Class frmOnlineUpload
             driver.PerformsendKeysById("searchFiledForm", "Form 27EQ")
             driver.EnterKeyFire("searchFiledForm")
         End If
-        ' Reached only after all three page waits succeed.
-        driver.DisposeForDriver(strWebbrowser)
+        ' Runs on every exit from the routine, including early returns and errors.
+        Finally
+            driver.DisposeForDriver(strWebbrowser)
+        End Try
     End Sub
     Private Sub btnViewReturn_Click(sender As Object, e As EventArgs) Handles btnViewReturn.Click
         ' An error raised anywhere inside the automation ends it, and execution resumes after the
@@ -265,7 +268,7 @@ Err_Renamed:
 
     Private Sub btnViewReturnIE_Click(sender As Object, e As EventArgs) Handles btnViewReturnIE.Click
         strWebbrowser = "Edge"
-        OnlineUploadByChrome()
+        ViewReturnByChrome()
     End Sub
     Private Sub btnViewReturnIE_MouseHover(sender As Object, e As EventArgs) Handles btnViewReturnIE.MouseHover
         btnViewReturnIE.BackgroundImage = frmAssesseeIndex.btnImage.Image
