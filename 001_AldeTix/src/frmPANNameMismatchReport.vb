@@ -140,8 +140,9 @@ Public Class frmPANNameMismatchReport
 
         End If
 
-        ' This second pass takes entries whose PAN is absent from the master for the same form and
-        ' assessee number. These are added after the joined rows and always get ColorCode 3.
+        ' This second pass selects entries whose PAN is absent from the master for the same form and
+        ' assessee number. The first pass's left join already adds these as Not Match with ColorCode
+        ' 3, so the query is cleared below and not run.
         Select Case lblForm.Text
             Case "26Q"
 
@@ -183,6 +184,7 @@ Public Class frmPANNameMismatchReport
                      " AND DudecteePAN NOT IN (Select Distinct PAN From " & strTableCheck & " Where FormNo = '27Q' and AssesseeNo   =" & strAssesseeNo & " ) AND DudecteePAN NOT IN ('PANNOTAVBL','PANINVALID','PANAPPLIED')  "
 
         End Select
+        StrSql = ""
 
 
         Dim intRowIDNotinMA As Integer = 0
