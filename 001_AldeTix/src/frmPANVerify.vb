@@ -14,6 +14,9 @@ Public Class frmPANVerify
             ' be fetched before Verify.
             Dim respCValidate As TxnResp = Await GalreRen_TDS.GalreRenUtility.TValidateSPVCaptcha(txtCaptchaIDPanVer.Text, txtCaptchaPANVer.Text)
             txtResp.Text = Newtonsoft.Json.JsonConvert.SerializeObject(respCValidate)
+            If Not respCValidate.IsSuccess Then
+                Exit Sub
+            End If
 
             Dim pvJson As TxnRespWObj(Of PANResult) = Await GalreRen_TDS.GalreRenUtility.TValidatePAN(txtPAN.Text, mskDOB.Text)
             ' This overwrites the captcha response, so only the PAN result stays shown.
