@@ -40,7 +40,7 @@ Public Class frmPreview
                 Dim WordOpt As New PdfRtfWordFormatOptions
                 ' The Word file sits beside the chosen PDF, e.g. C:\out\a.pdf gives C:\out\a.doc.
                 ' Conversion and deletion repeat this expression, so all three must stay alike.
-                DiskOpt.DiskFileName = _SaveFileDialog.FileName.Replace(".pdf", ".doc")
+                DiskOpt.DiskFileName = Path.ChangeExtension(_SaveFileDialog.FileName, ".doc")
 
                 With Report.ReportToView.ExportOptions
                     .ExportDestinationType = ExportDestinationType.DiskFile
@@ -48,18 +48,21 @@ Public Class frmPreview
                     .DestinationOptions = DiskOpt
                     .FormatOptions = WordOpt
                 End With
-                Report.ReportToView.Export()
                 Dim converter As New DocToPDFConverter()
-                Dim Pdoc As PdfDocument = converter.ConvertToPDF(_SaveFileDialog.FileName.Replace(".pdf", ".doc"))
+                Dim Pdoc As PdfDocument = Nothing
+                Try
+                    Report.ReportToView.Export()
+                    Pdoc = converter.ConvertToPDF(Path.ChangeExtension(_SaveFileDialog.FileName, ".doc"))
 
-                DiskOpt.DiskFileName = GalreRen_TDS.strSharedFolderPath & "\" & frmAssesseeIndex.txtTAN.Text & ".pdf"
+                    DiskOpt.DiskFileName = GalreRen_TDS.strSharedFolderPath & "\" & frmAssesseeIndex.txtTAN.Text & ".pdf"
 
-                Pdoc.Save(_SaveFileDialog.FileName)
+                    Pdoc.Save(_SaveFileDialog.FileName)
+                Finally
+                    If Pdoc IsNot Nothing Then Pdoc.Close()
+                    converter.Dispose()
 
-                File.Delete(_SaveFileDialog.FileName.Replace(".pdf", ".doc"))
-
-                Pdoc.Close()
-                converter.Dispose()
+                    File.Delete(Path.ChangeExtension(_SaveFileDialog.FileName, ".doc"))
+                End Try
 
                 MessageBox.Show("Export Successfully")
             End If
