@@ -14,6 +14,7 @@ Public Class frmRegistrationOfFirm
     ''' then write the margins back under "FirmRegistration".
     ''' </summary>
     Dim blnMarginChange As Boolean
+    Dim blnSaveFailed As Boolean
 
     ''' <summary>
     ''' Fills ReportToView, which must already hold the loaded report, with the saved firm row and
@@ -323,11 +324,13 @@ L1:
 
         dtTemp.Rows.Add(drNew)
         UpdateDataSet(strSQL, dtTemp)
+        If dtTemp.GetChanges() IsNot Nothing Then blnSaveFailed = True
 
 
 L0:
         Exit Sub
 L1:
+        blnSaveFailed = True
         MsgBox("Error at frmRegistrationOfFirm : SaveRegistrationOfFirm " & vbCrLf & Err.Description, MsgBoxStyle.Information)
         Resume L0
     End Sub
@@ -367,11 +370,13 @@ L1:
         Next
 
         UpdateDataSet(strSQL, dtTemp)
+        If dtTemp.GetChanges() IsNot Nothing Then blnSaveFailed = True
 
 
 L0:
         Exit Sub
 L1:
+        blnSaveFailed = True
         MsgBox("Error at frmRegistrationOfFirm : SaveRegOfFirmPartners " & vbCrLf & Err.Description, MsgBoxStyle.Information)
         Resume L0
     End Sub
@@ -411,11 +416,13 @@ L1:
         Next
 
         UpdateDataSet(strSQL, dtTemp)
+        If dtTemp.GetChanges() IsNot Nothing Then blnSaveFailed = True
 
 
 L0:
         Exit Sub
 L1:
+        blnSaveFailed = True
         MsgBox("Error at frmRegistrationOfFirm : SaveRegOfFirmMinor " & vbCrLf & Err.Description, MsgBoxStyle.Information)
         Resume L0
     End Sub
@@ -746,6 +753,7 @@ L1:
 
     Private Sub btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSave.Click
         btnSave.Enabled = False
+        blnSaveFailed = False
         ' The three tables are saved independently, so a failure partway can leave the firm row,
         ' partners and minors out of step.
         SaveRegistrationOfFirm()
@@ -753,10 +761,12 @@ L1:
         SaveRegOfFirmMinor()
         btnSave.Enabled = True
 
-        ' Each Save sub catches its own errors and shows its own message. This line is reached
-        ' even when one or more of them failed, and a failure in one table does not stop the
+        ' Each Save sub catches its own errors and shows its own message. This line is shown
+        ' only when none of them failed, and a failure in one table does not stop the
         ' others being saved.
-        MsgBox("Data Saved Successfully")
+        If Not blnSaveFailed Then
+            MsgBox("Data Saved Successfully")
+        End If
 
     End Sub
 
