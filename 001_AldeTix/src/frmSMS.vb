@@ -218,6 +218,7 @@ L1:
         frmPrevSMS.lblTotalSMS.Text = lblNoOfSMS.Text
         frmPrevSMS.ShowDialog()
 L0:
+        If frmPrevSMS IsNot Nothing Then frmPrevSMS.Dispose()
         Me.Cursor = Cursors.Default
         Exit Sub
 L1:
@@ -358,6 +359,7 @@ L1:
             Else
                 strGatewayResponse = SubmitSMSToGateway(strBulkNos(j), strSMSText, txtTemplate.Text)
             End If
+            If strGatewayResponse Is Nothing Then strGatewayResponse = ""
             If strGatewayResponse.Contains("Message Submitted") Then
                 blnMessageSubmitted = True
             ElseIf strGatewayResponse.Contains("Scheduled Successfully") Then
@@ -433,14 +435,19 @@ L1:
     Public Function SendSMSUsingWebService(ByVal strUser As String, ByVal strPassword As String, ByVal strRecip As String, ByVal strMsgText As String, ByVal strTemplateId As String,
                                       ByVal strSubmitSchedule As String, ByVal bytRetryForMin As Byte, Optional ByVal strSenderID As String = "") As String
         Dim xmlResult As System.Xml.XmlElement
+        Dim objBMSSMS As BSWS.BSWSSoapClient = Nothing
         Try
-            Dim objBMSSMS As New BSWS.BSWSSoapClient
+            objBMSSMS = New BSWS.BSWSSoapClient
             Dim strServerIP As String = ""
             xmlResult = objBMSSMS.SubmitSMSDLT(strUser, strPassword, strRecip, strMsgText, strSubmitSchedule, bytRetryForMin, strSenderID, "", "", "", strTemplateId)
             Return xmlResult.InnerText.ToString
         Catch ex As System.Net.WebException
             MsgBox("ScheduleSMS - SendSMSUsingWebService" + ex.Message)
             Return ""
+        Finally
+            If objBMSSMS IsNot Nothing Then
+                If objBMSSMS.State = System.ServiceModel.CommunicationState.Faulted Then objBMSSMS.Abort() Else objBMSSMS.Close()
+            End If
         End Try
 
     End Function
@@ -487,7 +494,7 @@ L1:
 L0:
         Exit Sub
 L1:
-        MsgBox("Error at frmSMS - txtMsgText_TextChanged :", Err.Description)
+        MsgBox("Error at frmSMS - txtMsgText_TextChanged :" & Err.Description)
         Resume L0
     End Sub
     ''' <summary>
@@ -601,34 +608,41 @@ L1:
         On Error GoTo L1
         Dim strSelectQry As String
 
+        Dim oOpenReader As IDataReader = Nothing
         ' lnID is a Long, so only a number goes into the query text.
         strSelectQry = "Select SMSText,TempletId From TDS_SMSMaster Where ID =" & lnID.ToString
         If TaxPro_TDS.blnIsMySql = False Then
 
             Dim oTbLedreader As SqlClient.SqlDataReader = GetReader(strSelectQry)
+            oOpenReader = oTbLedreader
             If oTbLedreader.Read Then
                 txtMsgText.Text = IIf(IsDBNull(oTbLedreader("SMSText")) = True, "", oTbLedreader("SMSText"))
+                txtTemplate.Text = oTbLedreader("TempletId").ToString
             Else
                 txtMsgText.Text = ""
+                txtTemplate.Text = ""
             End If
 
-            txtTemplate.Text = oTbLedreader("TempletId").ToString
             oTbLedreader.Close()
         Else
             Dim oTbLedreader As MySql.Data.MySqlClient.MySqlDataReader
             oTbLedreader = GetReaderMysql(strSelectQry)
+            oOpenReader = oTbLedreader
             If oTbLedreader.Read Then
                 txtMsgText.Text = IIf(IsDBNull(oTbLedreader("SMSText")) = True, "", oTbLedreader("SMSText"))
+                txtTemplate.Text = oTbLedreader("TempletId").ToString
             Else
                 txtMsgText.Text = ""
+                txtTemplate.Text = ""
             End If
 
-            txtTemplate.Text = oTbLedreader("TempletId").ToString
             oTbLedreader.Close()
 
         End If
 
 L0:
+        On Error Resume Next
+        If oOpenReader IsNot Nothing AndAlso Not oOpenReader.IsClosed Then oOpenReader.Close()
         Exit Sub
 L1:
         MsgBox("Error at frmSMS: LoadSMSText " & vbCrLf & Err.Description, MsgBoxStyle.Information)
