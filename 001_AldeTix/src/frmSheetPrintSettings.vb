@@ -154,6 +154,7 @@ L1:
         lCol = Me.sprPreview.ActiveSheet.ActiveColumnIndex
         ' Each style button replaces the whole font, so Bold drops any italic or underline. Val
         ' gives 0 for an empty size box, and Font rejects a size of 0.
+        If Val(Me.cboFontSize.Text) <= 0 Then Exit Sub
         Me.sprPreview.ActiveSheet.Cells.Get(lRow, lCol).Font = New Font(Me.cboFontList.Text, Val(Me.cboFontSize.Text), FontStyle.Bold, GraphicsUnit.Point, 0)
 
     End Sub
@@ -164,6 +165,7 @@ L1:
 
         lRow = Me.sprPreview.ActiveSheet.ActiveRowIndex
         lCol = Me.sprPreview.ActiveSheet.ActiveColumnIndex
+        If Val(Me.cboFontSize.Text) <= 0 Then Exit Sub
         Me.sprPreview.ActiveSheet.Cells.Get(lRow, lCol).Font = New Font(Me.cboFontList.Text, Val(Me.cboFontSize.Text), FontStyle.Italic, GraphicsUnit.Point, 0)
 
     End Sub
@@ -174,6 +176,7 @@ L1:
 
         lRow = Me.sprPreview.ActiveSheet.ActiveRowIndex
         lCol = Me.sprPreview.ActiveSheet.ActiveColumnIndex
+        If Val(Me.cboFontSize.Text) <= 0 Then Exit Sub
         Me.sprPreview.ActiveSheet.Cells.Get(lRow, lCol).Font = New Font(Me.cboFontList.Text, Val(Me.cboFontSize.Text), FontStyle.Underline, GraphicsUnit.Point, 0)
 
     End Sub
