@@ -38,6 +38,7 @@ Partial Public Class frmTANDataCorrectionForm
 
         ' A new ReportDocument is built on every click, so each preview shows the current form
         ' data and margins.
+        If Not Report.ReportToView Is Nothing Then Report.ReportToView.Close()
         Report.ReportToView = Nothing
         Report.ReportToView = New ReportDocument
         Report.ReportToView.Load(Application.StartupPath & "\Reports\TANCorrection.rpt")
@@ -79,6 +80,7 @@ PreviewError:
         chkDeductorFirmBranch.Checked = False
 
         chk2.Checked = False
+        chk3.Checked = False
         chkCentralStateGovt1.Checked = False
         chkCentralStateGovt3.Checked = False
         chkCentralStateGovt2.Checked = False
