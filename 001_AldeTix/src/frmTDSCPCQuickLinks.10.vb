@@ -39,6 +39,7 @@ Partial Public Class frmTDSCPCQuickLinks
             StrSQL = "TDS_NonSalaryTDSTransaction_" & cboFY.Text.Replace("-", "_")
             If chkAutoFillDataFromComputation.Checked = True Then
                 Call CheckTDSNonSalaryTDSTransactionTable()
+                lnSQL = "Select ChallanID, Count(ChallanID) from TDS_ComputationChallan Where AssesseeNo = " & lnAssesseeNo & " And TotalTaxDeposited > 0 And ChallanID IN ( Select Distinct TagedChallanID From " & StrSQL & "  Where AssesseeNo = " & lnAssesseeNo & " And ReturnType ='Original' And Quarter='" & cboQuarter.Text & "' And TagedChallanID > 0 And PAN NOT IN ('PANNOTAVBL','PANINVALID','PANAPPLIED','')) Group By ChallanID  Order by  Count(ChallanID) Desc"
             Else
                 ' The 26Q return keeps the quarter's rows in the year's table (001's Form 140, 006's
                 ' 26Q form, which names it with the year as shown) and its challans in
@@ -108,7 +109,7 @@ Partial Public Class frmTDSCPCQuickLinks
                 ' the quarter with a usable PAN. Only Original transactions are considered,
                 ' whatever blnRevised is. Count(ChallanID) counts rows of TDS_ComputationChallan
                 ' per ChallanID, not tagged transactions.
-                lnSQL = "Select ChallanID, Count(ChallanID) from TDS_ComputationChallan Where AssesseeNo = " & lnAssesseeNo & " And TotalTaxDeposited > 0 And ChallanID IN ( Select Distinct TagedChallanID From TDS_NonResidentTDSTransaction_" & cboFY.Text & "  Where AssesseeNo = " & lnAssesseeNo & " And ReturnType ='Original' And Quarter='" & cboQuarter.Text & "' And TagedChallanID > 0 And PAN NOT IN ('PANNOTAVBL','PANINVALID','PANAPPLIED','')) Group By ChallanID  Order by  Count(ChallanID) Desc"
+                lnSQL = "Select ChallanID, Count(ChallanID) from TDS_ComputationChallan Where AssesseeNo = " & lnAssesseeNo & " And TotalTaxDeposited > 0 And ChallanID IN ( Select Distinct TagedChallanID From " & IIf(blnIsMySql, "`", "[") & "TDS_NonResidentTDSTransaction_" & cboFY.Text & IIf(blnIsMySql, "`", "]") & "  Where AssesseeNo = " & lnAssesseeNo & " And ReturnType ='Original' And Quarter='" & cboQuarter.Text & "' And TagedChallanID > 0 And PAN NOT IN ('PANNOTAVBL','PANINVALID','PANAPPLIED','')) Group By ChallanID  Order by  Count(ChallanID) Desc"
             Else
                 ' The 27Q return: 001's Form 144 or 006's 27Q year table, challans as for 26Q.
                 lblTableName = "(Select AssesseeNo, ReturnType, ChallanID As SrNo, BSRCode As BankBranchCode, DateOfDeposit As DateOfChallan, ModeOfDeposite As ModeOfDeposit, ChallanNo, TotalTaxDeposited From TDS_ComputationChallan Where FY = '" & cboFY.Text & "' And Quarter = '" & cboQuarter.Text & "') C"
@@ -231,7 +232,7 @@ Partial Public Class frmTDSCPCQuickLinks
             ' Same choice as 27Q, but the candidates come from the TCS transactions of the
             ' quarter.
             If chkAutoFillDataFromComputation.Checked = True Then
-                lnSQL = "Select ChallanID, Count(ChallanID) from TDS_ComputationChallan Where AssesseeNo = " & lnAssesseeNo & " And TotalTaxDeposited > 0 And ChallanID IN ( Select Distinct TagedChallanID From [TDS_NonSalaryTCSTransaction_" & cboFY.Text & "]  Where AssesseeNo = " & lnAssesseeNo & " And ReturnType ='Original' And Quarter='" & cboQuarter.Text & "' And TagedChallanID > 0 And PAN NOT IN ('PANNOTAVBL','PANINVALID','PANAPPLIED','')) Group By ChallanID  Order by  Count(ChallanID) Desc"
+                lnSQL = "Select ChallanID, Count(ChallanID) from TDS_ComputationChallan Where AssesseeNo = " & lnAssesseeNo & " And TotalTaxDeposited > 0 And ChallanID IN ( Select Distinct TagedChallanID From " & IIf(blnIsMySql, "`", "[") & "TDS_NonSalaryTCSTransaction_" & cboFY.Text & IIf(blnIsMySql, "`", "]") & "  Where AssesseeNo = " & lnAssesseeNo & " And ReturnType ='Original' And Quarter='" & cboQuarter.Text & "' And TagedChallanID > 0 And PAN NOT IN ('PANNOTAVBL','PANINVALID','PANAPPLIED','')) Group By ChallanID  Order by  Count(ChallanID) Desc"
             Else
                 ' The 27EQ return: 001's Form 143 or 006's 27EQ year table, challans as for 26Q.
                 lblTableName = "(Select AssesseeNo, ReturnType, ChallanID As SrNo, BSRCode As BankBranchCode, DateOfDeposit As DateOfChallan, ModeOfDeposite As ModeOfDeposit, ChallanNo, TotalTaxDeposited From TDS_ComputationChallan Where FY = '" & cboFY.Text & "' And Quarter = '" & cboQuarter.Text & "') C"
