@@ -363,6 +363,7 @@ L0:
         ' A fresh automated browser is opened for each request, using the browser named in
         ' strWebbrowser.
         Dim driver As New DriverForAutomation(strWebbrowser)
+        Try
 
         Call driver.Navigate("https://www.tdscpc.gov.in/app/ded/loggrievance.xhtml")
 
@@ -379,7 +380,9 @@ L0:
             Application.DoEvents()
         End While
 
+        Finally
         Call driver.DisposeForDriver(strWebbrowser)
+        End Try
     End Sub
     Private Sub lblRequestForResolution_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblRequestForResolution.LinkClicked
         On Error GoTo L1
@@ -444,12 +447,14 @@ L0:
 L0:
         Exit Sub
 L1:
+        MsgBox("Error at frmTDSCPCQuickLinks : lblRequestForResolution_LinkClicked " & vbNewLine & Err.Description, MsgBoxStyle.Information)
         Resume L0
     End Sub
 
     Sub ResolutionTrackingByChrome()
 
         Dim driver As New DriverForAutomation(strWebbrowser)
+        Try
 
         Call driver.Navigate("https://www.tdscpc.gov.in/app/ded/grievancetracking.xhtml")
 
@@ -464,7 +469,9 @@ L1:
             Application.DoEvents()
         End While
 
+        Finally
         Call driver.DisposeForDriver(strWebbrowser)
+        End Try
     End Sub
 
 End Class
