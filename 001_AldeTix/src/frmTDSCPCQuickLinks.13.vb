@@ -105,7 +105,7 @@ ErrPart:
         driver.PerformsendKeysById("psw", txtPassword.Text)
         driver.PerformsendKeysById("tanpan", frmAssesseeIndex.txtTAN.Text)
         Do While driver.Url().Contains("https://www.tdscpc.gov.in/app/ded/prevstmtstatus.xhtml") = False
-            If driver.Url = "" Then Exit Sub
+            If driver.Url = "" Then Exit Do
             Application.DoEvents()
         Loop
         driver.DisposeForDriver(strWebbrowser)
@@ -178,6 +178,8 @@ ErrPart:
                 LastQuarter = "Q4"
         End Select
         If LastQuarter = "" Or strFormType = "" Or strAssessmentYear = "" Then
+            MsgBox("Unable to read Financial Year, Form Type or Quarter from the TRACES page.", MsgBoxStyle.Information)
+            Exit Sub
         End If
         System.Threading.Thread.Sleep(200)
         lblAssesseeNo.Text = lnAssesseeNo
@@ -294,6 +296,7 @@ ErrPart:
 
     Public Sub RequestForOnlineCorrectionByChrome()
         Dim driver As New DriverForAutomation(strWebbrowser)
+        Try
         driver.Navigate("https://www.tdscpc.gov.in/app/ded/crrctnwelcome.xhtml")
         driver.PerformsendKeysById("userId", txtUserID.Text)
         driver.PerformsendKeysById("psw", txtPassword.Text)
@@ -325,7 +328,9 @@ ErrPart:
 
         FillData(driver)
 
-        driver.DisposeForDriver(strWebbrowser)
+        Finally
+            driver.DisposeForDriver(strWebbrowser)
+        End Try
     End Sub
 
     Private Sub chkChrome_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkChrome.CheckedChanged
@@ -375,6 +380,7 @@ ErrPart:
 
         Do
 
+            If driver.Url() = "" Then driver.DisposeForDriver(strWebbrowser) : Exit Sub
             Application.DoEvents()
         Loop Until driver.Url() = "https://www.tdscpc.gov.in/app/"
         System.Threading.Thread.Sleep(300)
