@@ -60,11 +60,13 @@ Partial Public Class frmTDSCPCQuickLinks
         driver.PerformsendKeysById("userId", txtUserID.Text)
         driver.PerformsendKeysById("psw", txtPassword.Text)
         driver.PerformsendKeysById("tanpan", txtTAN.Text)
-        ' Only blnChromeNothing ends this wait early. The loop neither sleeps nor pumps messages.
+        ' Only blnChromeNothing ends this wait early. The loop sleeps briefly and pumps messages.
         Do Until driver.Url.Contains("filedownload.xhtml")
             If blnChromeNothing = True Then
                 Exit Sub
             End If
+            System.Windows.Forms.Application.DoEvents()
+            System.Threading.Thread.Sleep(100)
         Loop
         driver.ClickByXpath("/html/body/div[1]/form/div/div[3]/div/div[6]/table/tbody/tr/td[3]")
         System.Threading.Thread.Sleep(200)
@@ -72,9 +74,11 @@ Partial Public Class frmTDSCPCQuickLinks
         ' URL is empty, and DoEvents keeps the form responsive meanwhile.
         Do While driver.GetContent("body").ToString.Contains("Loading")
             If blnChromeNothing = True Then
+                driver.DisposeForDriver(strWebbrowser)
                 Exit Sub
             End If
             If driver.Url = "" Then
+                driver.DisposeForDriver(strWebbrowser)
                 Exit Sub
             End If
             System.Windows.Forms.Application.DoEvents()
