@@ -124,8 +124,9 @@ Partial Public Class frmTDSCPCQuickLinks
                         driver.Navigate("https://traces.tdscpc.gov.in/auth/consolidatedTraces/consolidatedPath")
                     End If
                 Catch ex As WebDriverTimeoutException
-                    ' A missing captcha box ends the sub without a message and also skips the
-                    ' DisposeForDriver call below.
+                    ' A missing captcha box ends the sub without a message after disposing
+                    ' the driver.
+                    driver.DisposeForDriver(strWebbrowser)
                     Exit Sub
                 End Try
 
