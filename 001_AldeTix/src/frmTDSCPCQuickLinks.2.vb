@@ -186,12 +186,14 @@ Partial Public Class frmTDSCPCQuickLinks
         strURL = "https://www.tdscpc.gov.in/app/ded/dashboard.xhtml"
 
         objDriver = New DriverForAutomation(strWebbrowser)
-        objDriver.Navigate(strURL)
-        objDriver.PerformsendKeysById("userId", txtUserID.Text)
-        objDriver.PerformsendKeysById("psw", txtPassword.Text)
-        objDriver.PerformsendKeysById("tanpan", frmAssesseeIndex.txtTAN.Text)
-
-        objDriver.DisposeForDriver(strWebbrowser)
+        Try
+            objDriver.Navigate(strURL)
+            objDriver.PerformsendKeysById("userId", txtUserID.Text)
+            objDriver.PerformsendKeysById("psw", txtPassword.Text)
+            objDriver.PerformsendKeysById("tanpan", frmAssesseeIndex.txtTAN.Text)
+        Finally
+            objDriver.DisposeForDriver(strWebbrowser)
+        End Try
     End Sub
     Private Sub lblDeductorDashboard_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
         ' Any error, including one from browser automation, ends the handler without a message
@@ -231,12 +233,14 @@ ErrHandler:
         strURL = "https://www.tdscpc.gov.in/app/ded/dedinbox.xhtml"
 
         objDriver = New DriverForAutomation(strWebbrowser)
-        objDriver.Navigate(strURL)
-        objDriver.PerformsendKeysById("userId", txtUserID.Text)
-        objDriver.PerformsendKeysById("psw", txtPassword.Text)
-        objDriver.PerformsendKeysById("tanpan", frmAssesseeIndex.txtTAN.Text)
-
-        objDriver.DisposeForDriver(strWebbrowser)
+        Try
+            objDriver.Navigate(strURL)
+            objDriver.PerformsendKeysById("userId", txtUserID.Text)
+            objDriver.PerformsendKeysById("psw", txtPassword.Text)
+            objDriver.PerformsendKeysById("tanpan", frmAssesseeIndex.txtTAN.Text)
+        Finally
+            objDriver.DisposeForDriver(strWebbrowser)
+        End Try
     End Sub
     Private Sub lblDeductorInbox_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
         On Error GoTo ErrHandler
@@ -301,12 +305,14 @@ ErrHandler:
         Dim objDriver As DriverForAutomation
 
         objDriver = New DriverForAutomation(strWebbrowser)
-        objDriver.Navigate(strUrl)
-        objDriver.PerformsendKeysById("userId", txtUserID.Text)
-        objDriver.PerformsendKeysById("psw", txtPassword.Text)
-        objDriver.PerformsendKeysById("tanpan", frmAssesseeIndex.txtTAN.Text)
-
-        objDriver.DisposeForDriver(strWebbrowser)
+        Try
+            objDriver.Navigate(strUrl)
+            objDriver.PerformsendKeysById("userId", txtUserID.Text)
+            objDriver.PerformsendKeysById("psw", txtPassword.Text)
+            objDriver.PerformsendKeysById("tanpan", frmAssesseeIndex.txtTAN.Text)
+        Finally
+            objDriver.DisposeForDriver(strWebbrowser)
+        End Try
     End Sub
 
     Private Sub lblDeclaration_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
