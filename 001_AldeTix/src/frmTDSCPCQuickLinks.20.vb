@@ -47,7 +47,7 @@ Partial Public Class frmTDSCPCQuickLinks
                 Dim js As IJavaScriptExecutor = driver.driver
                 Dim captcha As IWebElement = Nothing
                 Dim wait1 As New WebDriverWait(driver.driver, TimeSpan.FromSeconds(30))
-                ' If no verification field appears within 30 seconds, the timeout is swallowed and
+                ' If no verification field appears within 30 seconds, the user is told and
                 ' the method ends without opening the tracking page.
                 Try
                     'Wait and focus verification code field
@@ -95,6 +95,7 @@ OLTAS:
                     ' The tracking page is opened only while the browser still reports a URL.
                     If Not String.IsNullOrEmpty(driver.Url) Then driver.Navigate("https://traces.tdscpc.gov.in/auth/oltas/trackRequestScreen")
                 Catch wte As WebDriverTimeoutException
+                    MessageBox.Show("The verification code field did not appear on the TRACES login page within 30 seconds. Please try again.", "TRACES Login Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
                 End Try
             End If
