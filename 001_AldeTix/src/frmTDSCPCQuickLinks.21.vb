@@ -131,9 +131,12 @@ Partial Public Class frmTDSCPCQuickLinks
             End If
 
             FillData(DFA)
-            DFA.DisposeForDriver(TaxPro_TDS.strWebbrowser)
 
         Catch ex As Exception
+            MsgBox(ex.Message)
+        Finally
+            Me.Cursor = Cursors.Default
+            DFA.DisposeForDriver(TaxPro_TDS.strWebbrowser)
         End Try
 
 exit_method:
@@ -239,9 +242,12 @@ exit_method:
             End If
 
             FillData(DFA)
-            DFA.DisposeForDriver(TaxPro_TDS.strWebbrowser)
 
         Catch ex As Exception
+            MsgBox(ex.Message)
+        Finally
+            Me.Cursor = Cursors.Default
+            DFA.DisposeForDriver(TaxPro_TDS.strWebbrowser)
         End Try
 
 exit_method:
