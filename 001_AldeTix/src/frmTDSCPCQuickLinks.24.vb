@@ -36,11 +36,13 @@ Partial Public Class frmTDSCPCQuickLinks
             If String.IsNullOrEmpty(frmAssesseeIndex.txtTAN.Text) = True Then
                 Me.Cursor = Cursors.Default
                 MsgBox("Provide TAN of Deductor for Login on TRACES Portal.")
+                driver.DisposeForDriver(GalreRen_TDS.strWebbrowser)
                 GoTo endroutine
             End If
             If String.IsNullOrEmpty(strPassword) = True Then
                 Me.Cursor = Cursors.Default
                 MsgBox("Provide Login Password of Deductor for Login on TRACES Portal.")
+                driver.DisposeForDriver(GalreRen_TDS.strWebbrowser)
                 GoTo endroutine
             End If
             driver.Navigate("https://traces.tdscpc.gov.in/auth/login/loginScreen")
@@ -57,7 +59,7 @@ Partial Public Class frmTDSCPCQuickLinks
             js3 = driver.driver
             Await Task.Delay(500)
             ' Focuses the verification code field so the user can type the code straight away.
-            Dim input As IWebElement = driver.driver.FindElement(By.XPath("//input[contains(@aria-label,'Verification Code')]"))
+            Dim input As IWebElement = New WebDriverWait(CType(driver.driver, IWebDriver), TimeSpan.FromSeconds(20)).Until(Function(d As IWebDriver) d.FindElement(By.XPath("//input[contains(@aria-label,'Verification Code')]")))
             js3.ExecuteScript("arguments[0].focus();", input)
             input.Click()
             ' Spins until the browser URL equals this dashboard address exactly; the user types
@@ -96,8 +98,10 @@ Partial Public Class frmTDSCPCQuickLinks
             Thread.Sleep(1000)
             driver.ClickByXpath("//*[@id='cssdropdown']/li[2]/ul/li[7]/a")
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
+            MsgBox(ex.Message)
         End Try
-        ' Reached after success or any caught exception; the validation exits jump past this line.
+        ' Reached after success or any caught exception; the validation exits dispose before jumping.
         driver.DisposeForDriver(GalreRen_TDS.strWebbrowser)
 endroutine:
     End Sub
@@ -126,13 +130,16 @@ endroutine:
         If String.IsNullOrEmpty(txtTAN.Text) = True Then
             Me.Cursor = Cursors.Default
             MsgBox("Provide TAN of Deductor for Login on TRACES Portal.")
+            driver.DisposeForDriver(GalreRen_TDS.strWebbrowser)
             GoTo endroutine
         End If
         If String.IsNullOrEmpty(strPassword) = True Then
             Me.Cursor = Cursors.Default
             MsgBox("Provide Login Password of Deductor for Login on TRACES Portal.")
+            driver.DisposeForDriver(GalreRen_TDS.strWebbrowser)
             GoTo endroutine
         End If
+        Try
         driver.Navigate("https://traces.tdscpc.gov.in/auth/login/loginScreen")
         Do Until driver.IsPageLoadedSuccessfully = True
             Await Task.Delay(1000)
@@ -178,6 +185,10 @@ endroutine:
         Await Task.Delay(500)
 
         driver.Navigate("https://traces61.tdscpc.gov.in/app/ded/noticeao.xhtml")
+        Catch ex As Exception
+            Me.Cursor = Cursors.Default
+            MsgBox(ex.Message)
+        End Try
         driver.DisposeForDriver(GalreRen_TDS.strWebbrowser)
 endroutine:
     End Sub
