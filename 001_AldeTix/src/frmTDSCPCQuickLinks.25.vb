@@ -37,6 +37,7 @@ Partial Public Class frmTDSCPCQuickLinks
             Exit Sub
         End If
 
+        Try
         driverForAutomation.Navigate("https://traces.tdscpc.gov.in/auth/login/loginScreen")
 
         ' This polls once a second with no upper limit.
@@ -84,7 +85,12 @@ Partial Public Class frmTDSCPCQuickLinks
         Dim changeButton = wait.Until(Function(d) d.FindElement(By.XPath("(//span[contains(text(),'Profile')])[2]")))
         changeButton.Click()
 
-        driverForAutomation.DisposeForDriver(strWebbrowser)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        Finally
+            driverForAutomation.DisposeForDriver(strWebbrowser)
+            Me.Cursor = Cursors.Default
+        End Try
 
     End Sub
 
