@@ -177,6 +177,7 @@ L1:
 
         Dim objdriver As DriverForAutomation
         objdriver = New DriverForAutomation(strWebbrowser)
+        Try
         objdriver.Navigate("https://www.tdscpc.gov.in/app/ded/stmtstatus.xhtml")
 
         objdriver.PerformsendKeysById("userId", txtUserID.Text)
@@ -184,7 +185,7 @@ L1:
         objdriver.PerformsendKeysById("tanpan", frmAssesseeIndex.txtTAN.Text)
 
         ' This waits until the browser is back on the status page. An empty Url ends the method
-        ' before any filter is selected or the driver is disposed.
+        ' before any filter is selected.
         While objdriver.Url.Contains("https://www.tdscpc.gov.in/app/ded/stmtstatus.xhtml") = False
 
             If objdriver.Url = "" Then
@@ -202,8 +203,10 @@ L1:
         objdriver.PerformDropdownselectByValueById("quarter", Val((Strings.Right(cboQuarterRequest.Text, 1))) + 2)
         objdriver.PerformDropdownselectByValueById("formType", cboFormRequest.Text)
 
+        Finally
         ' The driver is disposed with the same browser name it was created with.
         objdriver.DisposeForDriver(strWebbrowser)
+        End Try
 
     End Sub
 
