@@ -124,10 +124,10 @@ ErrLine:
         driver.PerformsendKeysById("psw", txtPassword.Text)
         driver.PerformsendKeysById("tanpan", frmAssesseeIndex.txtTAN.Text)
         ' This waits until the browser reports the PAN verification page. An empty Url ends the
-        ' wait and returns before DisposeForDriver runs.
+        ' wait, and DisposeForDriver still runs.
         Do Until driver.Url.Contains("https://www.tdscpc.gov.in/app/ded/panverify.xhtml")
             If driver.Url = "" Then
-                Exit Sub
+                Exit Do
             End If
             Application.DoEvents()
         Loop
