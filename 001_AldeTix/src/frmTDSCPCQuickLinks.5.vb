@@ -225,6 +225,7 @@ Err_Handler:
         While (Not objDriver.Url.Contains("https://www.tdscpc.gov.in/app/ded/filedownload.xhtml"))
             ' An empty URL ends the wait at once instead of looping.
             If objDriver.Url = "" Then
+                objDriver.DisposeForDriver(strWebbrowser)
                 Exit Sub
             End If
             Application.DoEvents()
@@ -252,7 +253,6 @@ Err_Handler:
         strLoginPassword = txtPassword.Text
 
         Dim ie As Object
-        ie = CreateObject("InternetExplorer.Application")
 
         If strLoginUserID = "" Or strLoginPassword = "" Then
             MsgBox("You have not given Login A/c Details in master for TRACES Login on www.tdscpc.gov.in. Please provide the details.", MsgBoxStyle.Information)
@@ -263,6 +263,8 @@ Err_Handler:
             FileRequestedForDownloadByChrome()
             Exit Sub
         End If
+
+        ie = CreateObject("InternetExplorer.Application")
 
 
         On Error Resume Next
@@ -295,16 +297,16 @@ Err_Handler:
             i = i + 1
         End While
 
-        frmWebTDSCPC.WebBrowser1.Document.Forms("loginForm").DomElement("ded").Checked = True
+        ie.Document.Forms("loginForm")("ded").Checked = True
 
-        frmWebTDSCPC.WebBrowser1.Document.Forms("loginForm").DomElement("userId").value = strLoginUserID.ToString
-        Call frmWebTDSCPC.WebBrowser1.Document.Forms("loginForm").DomElement("userId").onchange()
+        ie.Document.Forms("loginForm")("userId").value = strLoginUserID.ToString
+        Call ie.Document.Forms("loginForm")("userId").onchange()
 
-        frmWebTDSCPC.WebBrowser1.Document.Forms("loginForm").DomElement("psw").value = strLoginPassword.ToString
-        Call frmWebTDSCPC.WebBrowser1.Document.Forms("loginForm").DomElement("psw").onchange()
+        ie.Document.Forms("loginForm")("psw").value = strLoginPassword.ToString
+        Call ie.Document.Forms("loginForm")("psw").onchange()
 
-        frmWebTDSCPC.WebBrowser1.Document.Forms("loginForm").DomElement("tanpan").value = frmAssesseeIndex.txtTAN.Text
-        frmWebTDSCPC.WebBrowser1.Document.GetElementById("userId").RaiseEvent("onchange")
+        ie.Document.Forms("loginForm")("tanpan").value = frmAssesseeIndex.txtTAN.Text
+        ie.Document.getElementById("userId").FireEvent("onchange")
 
         While ie.Busy
             Application.DoEvents()
@@ -331,6 +333,7 @@ Err_Handler:
         objDriver.PerformsendKeysById("tanpan", frmAssesseeIndex.txtTAN.Text)
         While (Not objDriver.Url.Contains("https://www.tdscpc.gov.in/app/ded/filedownload.xhtml"))
             If objDriver.Url = "" Then
+                objDriver.DisposeForDriver(strWebbrowser)
                 Exit Sub
             End If
             Application.DoEvents()
