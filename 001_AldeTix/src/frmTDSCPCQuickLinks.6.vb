@@ -77,6 +77,7 @@ ErrPart:
         ' Types user ID, password and TAN by element id. Unlike the embedded path, this neither
         ' selects "ded" nor raises onchange.
         Dim objDriver As New DriverForAutomation(TaxPro_TDS.strWebbrowser)
+        Try
         objDriver.Navigate("https://www.tdscpc.gov.in/app/ded/filedownload.xhtml")
         objDriver.PerformsendKeysById("userId", txtUserID.Text)
         objDriver.PerformsendKeysById("psw", txtPassword.Text)
@@ -92,8 +93,10 @@ ErrPart:
                 Application.DoEvents()
             End If
         End While
-        ' The driver is disposed with the same browser setting it was created with.
-        objDriver.DisposeForDriver(TaxPro_TDS.strWebbrowser)
+        Finally
+            ' The driver is disposed with the same browser setting it was created with.
+            objDriver.DisposeForDriver(TaxPro_TDS.strWebbrowser)
+        End Try
     End Sub
 
     ''' <summary>
@@ -158,6 +161,7 @@ ErrPart:
     ''' </summary>
     Sub DownloadForm16ByChrome()
         Dim objDriver As New DriverForAutomation(TaxPro_TDS.strWebbrowser)
+        Try
         objDriver.Navigate("https://www.tdscpc.gov.in/app/ded/filedownload.xhtml")
         objDriver.PerformsendKeysById("userId", txtUserID.Text)
         objDriver.PerformsendKeysById("psw", txtPassword.Text)
@@ -171,7 +175,9 @@ ErrPart:
                 Application.DoEvents()
             End If
         End While
-        objDriver.DisposeForDriver(TaxPro_TDS.strWebbrowser)
+        Finally
+            objDriver.DisposeForDriver(TaxPro_TDS.strWebbrowser)
+        End Try
     End Sub
     ''' <summary>
     ''' Same flow as the Form 16A link, including the flag it sets on the embedded path.
@@ -229,6 +235,7 @@ ErrPart:
     ''' </summary>
     Sub Download27DByChrome()
         Dim objDriver As New DriverForAutomation(TaxPro_TDS.strWebbrowser)
+        Try
         objDriver.Navigate("https://www.tdscpc.gov.in/app/ded/filedownload.xhtml")
         objDriver.PerformsendKeysById("userId", txtUserID.Text)
         objDriver.PerformsendKeysById("psw", txtPassword.Text)
@@ -242,7 +249,9 @@ ErrPart:
                 Application.DoEvents()
             End If
         End While
-        objDriver.DisposeForDriver(TaxPro_TDS.strWebbrowser)
+        Finally
+            objDriver.DisposeForDriver(TaxPro_TDS.strWebbrowser)
+        End Try
     End Sub
     ''' <summary>
     ''' Same flow as the other links, setting blnDownload27D on the embedded path.
@@ -298,10 +307,11 @@ ErrPart:
         Resume ExitPart
     End Sub
     ''' <summary>
-    ''' Same steps as Download16AByChrome. An empty URL returns before DisposeForDriver.
+    ''' Same steps as Download16AByChrome. An empty URL returns early, and DisposeForDriver still runs.
     ''' </summary>
     Public Sub DownloadJustificationReportByChrome()
         Dim objDriver As New DriverForAutomation(TaxPro_TDS.strWebbrowser)
+        Try
         objDriver.Navigate("https://www.tdscpc.gov.in/app/ded/filedownload.xhtml")
         objDriver.PerformsendKeysById("userId", txtUserID.Text)
         objDriver.PerformsendKeysById("psw", txtPassword.Text)
@@ -315,7 +325,9 @@ ErrPart:
                 Application.DoEvents()
             End If
         End While
-        objDriver.DisposeForDriver(TaxPro_TDS.strWebbrowser)
+        Finally
+            objDriver.DisposeForDriver(TaxPro_TDS.strWebbrowser)
+        End Try
     End Sub
     ''' <summary>
     ''' Same flow as the other links, setting blnDownloadJustificationReport on the embedded path.
