@@ -110,11 +110,12 @@ Partial Public Class frmTDSCPCQuickLinks
             frmWebTDSCPC.WebBrowser1.Navigate("https://www.tdscpc.gov.in/app/ded/crrctnwelcome.xhtml")
             ' IsBusy clears before the document is fully built, which is why ReadyState is also
             ' waited on until Complete. Neither loop has a timeout, so a page that never completes
-            ' keeps this handler spinning.
+            ' keeps this handler spinning until the browser form is closed.
             While frmWebTDSCPC.WebBrowser1.IsBusy
                 Application.DoEvents()
             End While
             While frmWebTDSCPC.WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+                If Not frmWebTDSCPC.Visible Then Exit Sub
                 Application.DoEvents()
             End While
 
@@ -138,8 +139,9 @@ Partial Public Class frmTDSCPCQuickLinks
 Exit_Handler:
         Exit Sub
 Err_Handler:
-        ' Resume clears the pending error and leaves quietly, so a failure is never reported to
-        ' the user.
+        ' The user is shown the error description, then Resume clears the pending error and
+        ' leaves.
+        MsgBox(Err.Description, vbOKOnly + vbInformation)
         Resume Exit_Handler
     End Sub
 
@@ -157,10 +159,10 @@ Err_Handler:
         ' once the user has finished signing in. DoEvents keeps this form responsive during the
         ' wait.
         While Not objChrome.Url().Contains("https://www.tdscpc.gov.in/app/ded/corrdownload.xhtml")
-            ' An empty Url is taken to mean the browser is gone. The method returns here, so
-            ' DisposeForDriver runs only after the target page has been reached.
+            ' An empty Url is taken to mean the browser is gone. The loop ends here, so
+            ' DisposeForDriver also runs when the browser has been closed.
             If objChrome.Url() = "" Then
-                Exit Sub
+                Exit While
             End If
             Application.DoEvents()
         End While
@@ -225,17 +227,20 @@ Err_Handler:
     ''' </summary>
     Public Sub CorrectionReadyForSubmissionByChrome()
         Dim objChrome As DriverForAutomation = New DriverForAutomation(strWebbrowser)
-        objChrome.Navigate("https://www.tdscpc.gov.in/app/ded/correadysub.xhtml")
-        objChrome.PerformsendKeysById("userId", txtUserID.Text)
-        objChrome.PerformsendKeysById("psw", txtPassword.Text)
-        objChrome.PerformsendKeysById("tanpan", frmAssesseeIndex.txtTAN.Text)
-        While Not objChrome.Url().Contains("https://www.tdscpc.gov.in/app/ded/correadysub.xhtml")
-            If objChrome.Url() = "" Then
-                Exit Sub
-            End If
-            Application.DoEvents()
-        End While
-        objChrome.DisposeForDriver(strWebbrowser)
+        Try
+            objChrome.Navigate("https://www.tdscpc.gov.in/app/ded/correadysub.xhtml")
+            objChrome.PerformsendKeysById("userId", txtUserID.Text)
+            objChrome.PerformsendKeysById("psw", txtPassword.Text)
+            objChrome.PerformsendKeysById("tanpan", frmAssesseeIndex.txtTAN.Text)
+            While Not objChrome.Url().Contains("https://www.tdscpc.gov.in/app/ded/correadysub.xhtml")
+                If objChrome.Url() = "" Then
+                    Exit Sub
+                End If
+                Application.DoEvents()
+            End While
+        Finally
+            objChrome.DisposeForDriver(strWebbrowser)
+        End Try
     End Sub
 
     ''' <summary>
@@ -300,17 +305,20 @@ Err_Handler:
     ''' </summary>
     Public Sub ViewedSavedStatementByChrome()
         Dim objChrome As DriverForAutomation = New DriverForAutomation(strWebbrowser)
-        objChrome.Navigate("https://www.tdscpc.gov.in/app/ded/savedcorrstmt.xhtml")
-        objChrome.PerformsendKeysById("userId", txtUserID.Text)
-        objChrome.PerformsendKeysById("psw", txtPassword.Text)
-        objChrome.PerformsendKeysById("tanpan", frmAssesseeIndex.txtTAN.Text)
-        While Not objChrome.Url().Contains("https://www.tdscpc.gov.in/app/ded/savedcorrstmt.xhtml")
-            If objChrome.Url() = "" Then
-                Exit Sub
-            End If
-            Application.DoEvents()
-        End While
-        objChrome.DisposeForDriver(strWebbrowser)
+        Try
+            objChrome.Navigate("https://www.tdscpc.gov.in/app/ded/savedcorrstmt.xhtml")
+            objChrome.PerformsendKeysById("userId", txtUserID.Text)
+            objChrome.PerformsendKeysById("psw", txtPassword.Text)
+            objChrome.PerformsendKeysById("tanpan", frmAssesseeIndex.txtTAN.Text)
+            While Not objChrome.Url().Contains("https://www.tdscpc.gov.in/app/ded/savedcorrstmt.xhtml")
+                If objChrome.Url() = "" Then
+                    Exit Sub
+                End If
+                Application.DoEvents()
+            End While
+        Finally
+            objChrome.DisposeForDriver(strWebbrowser)
+        End Try
     End Sub
 
     ''' <summary>
