@@ -84,7 +84,7 @@ ErrorHandler:
         selenium.PerformsendKeysById("userId", txtTaxpayerID.Text)
         selenium.PerformsendKeysById("psw", txtTaxPayerPassword.Text)
 
-        selenium.PerformsendKeysById("tanpan", frmAssesseeIndex.txtTAN.Text)
+        selenium.PerformsendKeysById("tanpan", frmAssesseeIndex.txtPAN.Text)
 
         selenium.DisposeForDriver(strWebbrowser)
 
@@ -146,7 +146,7 @@ ErrorHandler:
         selenium.PerformsendKeysById("userId", txtTaxpayerID.Text)
         selenium.PerformsendKeysById("psw", txtTaxPayerPassword.Text)
 
-        selenium.PerformsendKeysById("tanpan", frmAssesseeIndex.txtTAN.Text)
+        selenium.PerformsendKeysById("tanpan", frmAssesseeIndex.txtPAN.Text)
         selenium.DisposeForDriver(strWebbrowser)
 
 
@@ -378,7 +378,10 @@ ErrorHandler:
         ' Polls until the browser URL contains the demand-summary page. An empty URL returns at
         ' once, before the year, quarter and Go steps run.
         While Not selenium.Url().Contains("https://www.tdscpc.gov.in/app/ded/viewdemandsum.xhtml")
-            If selenium.Url() = "" Then Exit Sub
+            If selenium.Url() = "" Then
+                selenium.DisposeForDriver(strWebbrowser)
+                Exit Sub
+            End If
 
             Application.DoEvents()
         End While
