@@ -90,10 +90,11 @@ EarlyExit:
 
         'wait until LogOn
         While (objDriver.Url.Contains("https://www.tdscpc.gov.in/app/ded/tagchallan.xhtml") = False)
-            ' An empty URL is taken as a failed login. This exit returns before DisposeForDriver
-            ' runs.
+            ' An empty URL is taken as a failed login. DisposeForDriver runs before this exit
+            ' returns.
             If objDriver.Url = "" Then
                 'Error in Login; So exit
+                objDriver.DisposeForDriver(strWebbrowser)
                 Exit Sub
             End If
             Application.DoEvents()
@@ -174,9 +175,10 @@ EarlyExit:
 
         'wait until LogOn
         While (objDriver.Url.Contains("https://www.tdscpc.gov.in/app/ded/trackchallan.xhtml") = False)
-            ' An empty URL ends the wait here too, and DisposeForDriver is skipped on this path.
+            ' An empty URL ends the wait here too, and DisposeForDriver runs on this path.
             If objDriver.Url = "" Then
                 'Error in Login; So exit
+                objDriver.DisposeForDriver(strWebbrowser)
                 Exit Sub
             End If
             Application.DoEvents()
