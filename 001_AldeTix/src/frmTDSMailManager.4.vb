@@ -136,6 +136,9 @@ L1:     MsgBox("Error at frmTDSMailManager - chkPrefixFileNo_CheckedChanged :" &
                             Exit Sub
                         End If
                     End If
+                ElseIf Strings.Left(strAttachmentName, Len(strClientPAN)) = strClientPAN And strClientPAN <> "" Then
+                    Shell("explorer " & Chr(34) & strSharedFolderPath & "\TDSMailManager\" & strAttachmentName & Chr(34), AppWinStyle.MaximizedFocus)
+                    Exit Sub
                 End If
 
             Else
@@ -177,10 +180,9 @@ L1:     MsgBox("Error at frmTDSMailManager - chkPrefixFileNo_CheckedChanged :" &
                                 Else
                                     Do
                                         If File.Exists(strTempFile) = True Then
-                                            ' Shell returns as soon as the helper starts and does
-                                            ' not wait for it to finish. That is why the output
-                                            ' file is polled for below.
-                                            Shell(Application.StartupPath & "\TPPDFNew.exe " & Chr(34) & strTempFile & Chr(34) & " " & Chr(34) & strNewFile & Chr(34) & " decrypt " & Chr(34) & strPDFFile & Chr(34) & " " & "10100000" & " " & Chr(34), AppWinStyle.MinimizedFocus)
+                                            ' Shell waits for the helper to finish, so the output
+                                            ' file is complete before it is checked below.
+                                            Shell(Application.StartupPath & "\TPPDFNew.exe " & Chr(34) & strTempFile & Chr(34) & " " & Chr(34) & strNewFile & Chr(34) & " decrypt " & Chr(34) & strPDFFile & Chr(34) & " " & "10100000" & " " & Chr(34), AppWinStyle.MinimizedFocus, True)
                                             Exit Do
                                         End If
                                         iLoop = iLoop + 1
@@ -374,6 +376,9 @@ L1:      MsgBox("Error at frmTDSMailManager : btnRefreshRegister_Click :" & vbNe
                         Exit Sub
                     End If
                 End If
+            ElseIf Strings.Left(strAttachmentName, Len(strClientPAN)) = strClientPAN And strClientPAN <> "" Then
+                Shell("explorer " & Chr(34) & strSharedFolderPath & "\TDSMailManager\" & strAttachmentName & Chr(34), AppWinStyle.MaximizedFocus)
+                Exit Sub
             End If
 
         Else
@@ -408,7 +413,7 @@ L1:      MsgBox("Error at frmTDSMailManager : btnRefreshRegister_Click :" & vbNe
                             Else
                                 Do
                                     If File.Exists(strTempFile) = True Then
-                                        Shell(Application.StartupPath & "\TPPDFNew.exe " & Chr(34) & strTempFile & Chr(34) & " " & Chr(34) & strNewFile & Chr(34) & " decrypt " & Chr(34) & strPDFFile & Chr(34) & " " & "10100000" & " " & Chr(34), AppWinStyle.MinimizedFocus)
+                                        Shell(Application.StartupPath & "\TPPDFNew.exe " & Chr(34) & strTempFile & Chr(34) & " " & Chr(34) & strNewFile & Chr(34) & " decrypt " & Chr(34) & strPDFFile & Chr(34) & " " & "10100000" & " " & Chr(34), AppWinStyle.MinimizedFocus, True)
                                         Exit Do
                                     End If
                                     iLoop = iLoop + 1
