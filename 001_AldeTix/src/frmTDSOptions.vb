@@ -189,14 +189,12 @@ L1:
         Dim Sql As String
         Dim tmpTable As New DataTable
         Dim tmpRow As DataRow
-        Sql = "Delete From TDS_Option"
-        RunSql(Sql)
         Sql = "Select * From TDS_Option"
         tmpTable = GetTable(Sql)
         If tmpTable.Rows.Count = 0 Then
             tmpRow = tmpTable.NewRow()
         Else
-            tmpRow = tmpTable.Rows(0)
+            tmpRow = tmpTable.NewRow()
         End If
         tmpRow.Item("LoadAssesseeList") = Val(IIf(ChkdonotLoadAssessee.Checked = True, 1, 0))
         tmpRow.Item("DoNotUseJarFile") = Val(IIf(chkDoNotUseJarFile.Checked = True, 1, 0))
@@ -214,6 +212,10 @@ L1:
         tmpRow.Item("DoNotConsiderInterestMonthInCaseOfLastDateOfMonth") = Val(IIf(chkDoNotConsiderInterestMonthInCaseOfLastDateOfMonth.Checked = True, 1, 0))
         tmpRow.Item("SharedFolderPath") = strSharedFolderPath
         tmpRow.Item("DoNotAutoUpdate") = IIf(chkAutoUpdate.Checked = True, 1, 0)
+        Sql = "Delete From TDS_Option"
+        RunSql(Sql)
+        Sql = "Select * From TDS_Option"
+        tmpTable.Rows.Clear()
         If tmpTable.Rows.Count = 0 Then tmpTable.Rows.Add(tmpRow)
         UpdateDataSet(Sql, tmpTable)
         MsgBox("Saved Successfully", vbInformation)
@@ -331,10 +333,29 @@ L1:
 
             My.Computer.FileSystem.RenameFile(Application.StartupPath & "\chromedriver.exe", "chromedriverOld.exe")
             client = New System.Net.WebClient
-            client.DownloadFile("http://downloads.example/Temp/chromedriver.exe", Application.StartupPath & "\chromedriver.exe")
+            Try
+                client.DownloadFile("http://downloads.example/Temp/chromedriver.exe", Application.StartupPath & "\chromedriver.exe")
+            Catch ex As Exception
+                If File.Exists(Application.StartupPath & "\chromedriver.exe") Then File.Delete(Application.StartupPath & "\chromedriver.exe")
+                My.Computer.FileSystem.RenameFile(Application.StartupPath & "\chromedriverOld.exe", "chromedriver.exe")
+                Me.Cursor = Cursors.Default
+                ShowMessage("Chrome Driver Update Failed." & vbCrLf & ex.Message)
+                Exit Sub
+            Finally
+                client.Dispose()
+            End Try
         Else
             client = New System.Net.WebClient
-            client.DownloadFile("http://downloads.example/Temp/chromedriver.exe", Application.StartupPath & "\chromedriver.exe")
+            Try
+                client.DownloadFile("http://downloads.example/Temp/chromedriver.exe", Application.StartupPath & "\chromedriver.exe")
+            Catch ex As Exception
+                If File.Exists(Application.StartupPath & "\chromedriver.exe") Then File.Delete(Application.StartupPath & "\chromedriver.exe")
+                Me.Cursor = Cursors.Default
+                ShowMessage("Chrome Driver Update Failed." & vbCrLf & ex.Message)
+                Exit Sub
+            Finally
+                client.Dispose()
+            End Try
         End If
         Me.Cursor = Cursors.Default
         ShowMessage("Chrome Driver Update Successfully.")
