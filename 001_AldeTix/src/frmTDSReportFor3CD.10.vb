@@ -288,7 +288,7 @@ Err_Handler:
                 Case "92C"
                     strNatureOfPayment = "Payments made to Union Govt. employees."
                 Case Else
-                    strNatureOfPayment = dRow.Item("NatureOfPayment")
+                    strNatureOfPayment = dRow.Item("NatureOfPayment").ToString
             End Select
 
             strSql = "Insert INTO [TDS_TDSTCSSummary_3CD]  (AssesseeNo,FY,SectionCode,NatureOfPayment) Values (@AssesseeNo, @FY, @SectionCode, @NatureOfPayment)"
