@@ -249,13 +249,13 @@ Err_Hand:
                 drNonSalaryComputationTableDetail.Close()
                 cmdNonSalaryComputationTableDetail = Nothing
 
-                ' This exclusion list is not the same as the one in the column 4 query above, nor
-                ' the one in the salary method. Edit each list on its own and check the others.
+                ' This exclusion list is not the same as the one in the column 4 query above. Edit
+                ' each list on its own and check the others.
                 strSQl = "Select IsNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From [" & "" & strNonSalaryComputationTable & "" & "]" &
                         " Where AssesseeNo = @AssesseeNo And ReturnType='Original'" &
                         " And Isnull(UpdationMode,'') Not IN ('Delete') " &
                         " And TDSSection = @TDSSection And NatureOfPayment = @NatureOfPayment" &
-                        " And Left(ReasonForDeduction,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTDS,0) > 0"
+                        " And Left(ReasonForDeduction,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTDS,0) > 0"
 
                 DataGateway.CheckDatabaseConnection()
                 cmdNonSalaryComputationTableDetail = New SqlCommand(strSQl, cnTPTDS)
@@ -274,7 +274,7 @@ Err_Hand:
                         " Where AssesseeNo = @AssesseeNo And ReturnType='Original'" &
                         " And Isnull(UpdationMode,'') Not IN ('Delete') " &
                         " And TDSSection = @TDSSection And NatureOfPayment = @NatureOfPayment" &
-                        " And Left(ReasonForDeduction,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTDS,0) > 0"
+                        " And Left(ReasonForDeduction,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTDS,0) > 0"
 
                 DataGateway.CheckDatabaseConnection()
                 cmdNonSalaryComputationTableDetail = New SqlCommand(strSQl, cnTPTDS)
