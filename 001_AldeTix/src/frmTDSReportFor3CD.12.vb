@@ -175,8 +175,8 @@ Partial Public Class frmTDSReportFor3CD
                 cmd = Nothing
             End If
         End If
-' On an error partway through, the totals already added by earlier queries stay added. This block
-' closes any reader the error left open.
+' On an error partway through, the totals already added by earlier queries stay added. The error
+' handler closes any reader the error left open and raises the error to the caller.
 CleanUp:
         If rdr IsNot Nothing Then
             cmd = Nothing
@@ -185,10 +185,14 @@ CleanUp:
         cmd = Nothing
         Exit Sub
 ErrorHandler:
-        ' The error is only shown to the user and not raised again, so the caller cannot tell that
-        ' the totals are incomplete.
-        MsgBox("Error at frmTDSReportFor3CD : GetNonResidentComputationTotalAmtDetail " & vbCrLf & Err.Description, vbInformation)
-        Resume CleanUp
+        ' The error is shown to the user and then raised again, so the caller can tell that the
+        ' totals are incomplete.
+        Dim errNumber As Integer = Err.Number
+        Dim errDescription As String = Err.Description
+        MsgBox("Error at frmTDSReportFor3CD : GetNonResidentComputationTotalAmtDetail " & vbCrLf & errDescription, vbInformation)
+        If rdr IsNot Nothing Then rdr.Close()
+        cmd = Nothing
+        Err.Raise(errNumber, "frmTDSReportFor3CD.GetNonResidentComputationTotalAmtDetail", errDescription)
     End Sub
 
 End Class
