@@ -194,15 +194,15 @@ Err_Renamed:
                     drFileRT.Item("DueDate") = GetReturnDueDate(lblFY.Text, drReturnDetail.Item("Quarter"), EncodeDeductorType(frmAssesseeIndex.cboDeductorType.Text), StateNameToCode(frmAssesseeIndex.cboState.Text), drFileRT.Item("TypeOfForm"))
                 Case "24G"
                     ' For 24G, the Mar quarter is due on 30 April of the year in the last four
-                    ' characters of the FY text. Jan and Feb are due on 15 April of that same
-                    ' year. Any other quarter value is due on 15 April of the year in the first
-                    ' four characters. All are built as dd/MM/yyyy strings.
+                    ' characters of the FY text. Jan and Feb are due on 15th of the next month of
+                    ' that same year. Any other month (Apr to Dec) is due on 15th of the next month
+                    ' of the year in the first four characters. All are built as dd/MM/yyyy strings.
                     If drReturnDetail.Item("Quarter") = "Mar" Then
                         drFileRT.Item("DueDate") = "30/04/" & Strings.Right(lblFY.Text, 4)
                     ElseIf drReturnDetail.Item("Quarter") = "Jan" Or drReturnDetail.Item("Quarter") = "Feb" Then
-                        drFileRT.Item("DueDate") = "15/04/" & Strings.Right(lblFY.Text, 4)
+                        drFileRT.Item("DueDate") = "15/" & If(drReturnDetail.Item("Quarter") = "Jan", "02", "03") & "/" & Strings.Right(lblFY.Text, 4)
                     Else
-                        drFileRT.Item("DueDate") = "15/04/" & Strings.Left(lblFY.Text, 4)
+                        drFileRT.Item("DueDate") = DateSerial(CInt(Val(Strings.Left(lblFY.Text, 4))), DateTime.ParseExact(drReturnDetail.Item("Quarter").ToString.Trim, "MMM", System.Globalization.CultureInfo.InvariantCulture).Month + 1, 15).ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
                     End If
             End Select
             drFileRT.Item("DateOfFurnish") = drReturnDetail.Item("ReturnDate")
