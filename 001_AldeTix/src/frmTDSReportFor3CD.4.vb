@@ -47,6 +47,7 @@ Partial Public Class frmTDSReportFor3CD
     ' The status grid holds two rows per form: the even row is Original and the odd row below it
     ' is Revised. Rows 0/1 are 24Q, 2/3 are 26Q, 4/5 are 27Q and 6/7 are 27EQ. Columns 2 to 5 are
     ' quarters 1 to 4. Revised is tested first, so it wins when both are ticked.
+    str24Q1ReturnType = ""
     If sprStatus_Sheet1.Cells(1, 2).Value = True Then
       str24Q1ReturnType = "Revised"
     ElseIf sprStatus_Sheet1.Cells(0, 2).Value = True Then
@@ -472,6 +473,7 @@ Partial Public Class frmTDSReportFor3CD
       Dim dr As DataRow
       dr = dtbTmp1.Rows(j)
       strSection = ""
+      NatureOfPayment = Nothing
       Section = dr("SectionCode").ToString
 
       ' A code in the form "section-nature" is split at the hyphen. For example, "194C-Contractor"
