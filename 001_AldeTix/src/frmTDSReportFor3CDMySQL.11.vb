@@ -95,7 +95,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 Case "92C"
                     strNOP = "Payments made to Union Govt. employees."
                 Case Else
-                    strNOP = dr.Item("NatureOfPayment")
+                    strNOP = dr.Item("NatureOfPayment").ToString
             End Select
 
             mySQL = "Insert INTO TDS_TDSTCSSummary_3CD  (AssesseeNo,FY,SectionCode,NatureOfPayment) Values (@AssesseeNo, @FY, @SectionCode, @NatureOfPayment)"
