@@ -104,10 +104,10 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 drMyReaderMySql.Close()
                 cmdMyCommandMySql = Nothing
 
-                ' This is the mirror of the query above: 'A' rows are left out instead of 'B'
-                ' rows. With rows of 1000 paid coded 'A' with TDS 10 and 2000 paid coded 'B' with
-                ' TDS 40, the total paid is 3000, out of 4 is 1000, out of 5 is 2000, out of 6 is
-                ' 40, out of 7 is 1000 and on 8 is 10.
+                ' This matches the query above but also leaves out 'A' rows. With rows of 1000
+                ' paid coded 'A' with TDS 10 and 2000 paid coded 'B' with TDS 40, the total paid
+                ' is 3000, out of 4 is 1000, out of 5 is 0, out of 6 is 0, out of 7 is 1000 and
+                ' on 8 is 10.
                 stQuery = "Select IfNull(Sum(AmountPaid),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5" & _
                                     " From `" + strNonSalaryComputationTable + "`" & _
                                     " Where AssesseeNo = @AssesseeNo" & _
@@ -115,7 +115,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                                     " And IfNull(UpdationMode,'') Not IN ('Delete') " & _
                                     " And TDSSection = @TDSSection" & _
                                     " And NatureOfPayment = @NatureOfPayment" & _
-                                    " And Left(ReasonForDeduction,1) Not IN ('A','T','Y','S','Z','R') And IfNull(TotalTDS,0) > 0"
+                                    " And Left(ReasonForDeduction,1) Not IN ('A','B','T','Y','S','Z','R') And IfNull(TotalTDS,0) > 0"
 
                 DataGateway.CheckDatabaseConnection()
                 cmdMyCommandMySql = New MySqlCommand(stQuery, cnTPTDSMySql)
@@ -137,7 +137,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                                     " And IfNull(UpdationMode,'') Not IN ('Delete') " & _
                                     " And TDSSection = @TDSSection" & _
                                     " And NatureOfPayment = @NatureOfPayment" & _
-                                    " And Left(ReasonForDeduction,1) Not IN ('A','T','Y','S','Z','R') And IfNull(TotalTDS,0) > 0"
+                                    " And Left(ReasonForDeduction,1) Not IN ('A','B','T','Y','S','Z','R') And IfNull(TotalTDS,0) > 0"
 
                 DataGateway.CheckDatabaseConnection()
                 cmdMyCommandMySql = New MySqlCommand(stQuery, cnTPTDSMySql)
