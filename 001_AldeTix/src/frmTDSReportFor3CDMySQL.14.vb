@@ -193,14 +193,16 @@ Err_Rtn:
                     ' frmAssesseeIndex.
                     MyDataTableTDS_TDSReturnFileSummaryNewRow("DueDate") = GetReturnDueDate(lblFY.Text, MyDataTableRowReturnDetails("Quarter"), EncodeDeductorType(frmAssesseeIndex.cboDeductorType.Text), StateNameToCode(frmAssesseeIndex.cboState.Text), MyDataTableTDS_TDSReturnFileSummaryNewRow("TypeOfForm"))
                 Case "24G"
-                    ' For 24G, Mar gives 30/04 and Jan or Feb give 15/04 of the FY's last four
-                    ' characters. Other months give 15/04 of its first four characters.
+                    ' For 24G, Mar gives 30/04 of the FY's last four characters. Other months give
+                    ' the 15th of the next month, in the FY's last four characters for Dec, Jan or
+                    ' Feb and in its first four characters otherwise.
                     If MyDataTableRowReturnDetails("Quarter") = "Mar" Then
                         MyDataTableTDS_TDSReturnFileSummaryNewRow("DueDate") = "30/04" & "/" & Microsoft.VisualBasic.Right(lblFY.Text, 4)
                     ElseIf MyDataTableRowReturnDetails("Quarter") = "Jan" Or MyDataTableRowReturnDetails("Quarter") = "Feb" Then
-                        MyDataTableTDS_TDSReturnFileSummaryNewRow("DueDate") = "15/04" & "/" & Microsoft.VisualBasic.Right(lblFY.Text, 4)
+                        MyDataTableTDS_TDSReturnFileSummaryNewRow("DueDate") = "15/" & IIf(MyDataTableRowReturnDetails("Quarter") = "Jan", "02", "03") & "/" & Microsoft.VisualBasic.Right(lblFY.Text, 4)
                     Else
-                        MyDataTableTDS_TDSReturnFileSummaryNewRow("DueDate") = "15/04" & "/" & Microsoft.VisualBasic.Left(lblFY.Text, 4)
+                        Dim intNextMonth As Integer = DateTime.ParseExact(MyDataTableRowReturnDetails("Quarter").ToString.Trim, "MMM", Globalization.CultureInfo.InvariantCulture).Month Mod 12 + 1
+                        MyDataTableTDS_TDSReturnFileSummaryNewRow("DueDate") = "15/" & intNextMonth.ToString("00") & "/" & IIf(intNextMonth = 1, Microsoft.VisualBasic.Right(lblFY.Text, 4), Microsoft.VisualBasic.Left(lblFY.Text, 4))
                     End If
             End Select
             MyDataTableTDS_TDSReturnFileSummaryNewRow("DateOfFurnish") = MyDataTableRowReturnDetails("ReturnDate")
