@@ -28,28 +28,18 @@ Partial Public Class frmTDSReportFor3CDMySQL
         Dim dtDateOfPayment As Date
         Dim strDateOfPayment As String
         Dim dblInterest As Double
-        '---- Delete old Interest entry
         DataGateway.CheckDatabaseConnection()
-        ' This delete commits on its own before any row is gathered. If a later step raises an
-        ' error, the handler shows a message and nothing is inserted. The summary for this
-        ' deductor and year then stays empty until a run completes.
-        strQuery = "Delete From TDS_TDSInterestPaidSummary_3CD Where AssesseeNo =@AssesseeNo And FY =@FY"
-        DataGateway.CheckDatabaseConnection()
-        cmd = New MySqlCommand(strQuery, cnTPTDSMySql)
-        cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
-        cmd.Parameters.AddWithValue("@FY", lblFY.Text)
-        cmd.ExecuteNonQuery()
-        cmd = Nothing
 
         strQuery = "Select * From TDS_TDSInterestPaidSummary_3CD Where AssesseeNo =@AssesseeNo And FY =@FY"
         objDAChallan = New MySqlDataAdapter(strQuery, cnTPTDSMySql)
         objDAChallan.SelectCommand.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
         objDAChallan.SelectCommand.Parameters.AddWithValue("@FY", lblFY.Text)
-        ' The delete above has just emptied these rows, so this fill normally returns no rows. It
-        ' is still needed: it gives the table its schema, which lets MySqlCommandBuilder build the
-        ' INSERT used by Update at the end. Every quarter block checks for duplicates against this
-        ' table, so it must be filled before the first block runs.
+        ' The old rows are still saved at this point, so they are cleared from the table after the
+        ' fill. The fill is still needed: it gives the table its schema, which lets
+        ' MySqlCommandBuilder build the INSERT used by Update at the end. Every quarter block checks
+        ' for duplicates against this table, so it must be filled before the first block runs.
         objDAChallan.Fill(objDTChallan)
+        objDTChallan.Clear()
 
         ''24Q===============================================================
         str24Q1ReturnType = ""
@@ -776,7 +766,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
             cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
             cmd.Parameters.AddWithValue("@FY", lblFY.Text)
             rsTemp = cmd.ExecuteReader
-            If rsTemp.Read Then
+            Do While rsTemp.Read
                 If Val(rsTemp("InterestPaid").ToString()) > 0 Then
                     ' 26QB rows are added without the duplicate check used for challans. They
                     ' carry no challan number or BSR code to match on.
@@ -795,8 +785,19 @@ Partial Public Class frmTDSReportFor3CDMySQL
                     objDRChallan("BSRCode") = String.Empty
                     objDTChallan.Rows.Add(objDRChallan)
                 End If
-            End If : rsTemp.Close() : cmd = Nothing
+            Loop : rsTemp.Close() : cmd = Nothing
         End If
+
+        '---- Delete old Interest entry
+        ' The old rows are deleted only after every new row has been gathered, so an error in an
+        ' earlier step leaves the saved summary as it was.
+        strQuery = "Delete From TDS_TDSInterestPaidSummary_3CD Where AssesseeNo =@AssesseeNo And FY =@FY"
+        DataGateway.CheckDatabaseConnection()
+        cmd = New MySqlCommand(strQuery, cnTPTDSMySql)
+        cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
+        cmd.Parameters.AddWithValue("@FY", lblFY.Text)
+        cmd.ExecuteNonQuery()
+        cmd = Nothing
 
         ' The builder derives the INSERT from the SELECT * used to fill the table. Every row here
         ' was added in this run and is in Added state, so Update issues only INSERTs, one per row.
