@@ -52,14 +52,16 @@ Partial Public Class frmTDSReportFor3CDMySQL
         End If
 
         If CheckTableExist("TDS_ComputationChallan") = True Then
-            ' The challans are not filtered by FY here; the year is applied below. Only
+            ' The challans are filtered by their FY column, so a later year's challans are not
+            ' counted; a March deduction deposited in April stays in its year. Only
             ' Original-return rows that are not marked deleted and that have positive interest, a
             ' challan number and a deposit date are read. Distinct collapses identical
             ' interest/challan/BSR/date lines into one.
-            strSql = "Select Distinct Interest,ChallanNo,BSRCode,DateOfDeposit From TDS_ComputationChallan Where AssesseeNo = @AssesseeNo And ReturnType='Original' And IfNull(UpdationMode,'') Not IN ('Delete')  And Interest > 0 And ChallanNo <> '' And DateOfDeposit <> '' "
+            strSql = "Select Distinct Interest,ChallanNo,BSRCode,DateOfDeposit From TDS_ComputationChallan Where AssesseeNo = @AssesseeNo And ReturnType='Original' And IfNull(UpdationMode,'') Not IN ('Delete')  And Interest > 0 And ChallanNo <> '' And DateOfDeposit <> '' And FY = @FY "
             CheckDatabaseConnection()
             mysqlCmd = New MySql.Data.MySqlClient.MySqlCommand(strSql, cnTPTDSMySql)
             mysqlCmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
+            mysqlCmd.Parameters.AddWithValue("@FY", lblFY.Text)
             mySqlReader = mysqlCmd.ExecuteReader
             Do While mySqlReader.Read
                 strDateOfPayment = mySqlReader("DateOfDeposit").ToString
@@ -67,7 +69,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 If strDateOfPayment <> "" Then
                     dateDateOfDeposit = CDate(strDateOfPayment)
                     ' Only a lower bound is applied: for FY "2023-2024" deposits on or after
-                    ' "01/04/2023" are kept, and later deposits are not cut off. CDate reads both
+                    ' "01/04/2023" are kept. CDate reads both
                     ' strings with the current culture, so "01/04/" means 1 April only under a
                     ' day-first date format.
                     If dateDateOfDeposit >= CDate("01/04/" & Strings.Left(lblFY.Text, 4)) Then
@@ -99,9 +101,8 @@ Partial Public Class frmTDSReportFor3CDMySQL
             mysqlCmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
             mysqlCmd.Parameters.AddWithValue("@FY", lblFY.Text)
             mySqlReader = mysqlCmd.ExecuteReader
-            ' Only the first record read is used, so at most one 26QB row is added however many
-            ' match.
-            If mySqlReader.Read = True Then
+            ' One 26QB row is added for each matching record.
+            Do While mySqlReader.Read
                 If Val(mySqlReader("InterestPaid").ToString) > 0 Then
                     Dim dr As DataRow
                     dr = dtChallanSummary.NewRow
@@ -117,7 +118,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                     dr("BSRCode") = String.Empty
                     dtChallanSummary.Rows.Add(dr)
                 End If
-            End If
+            Loop
             mySqlReader.Close()
             mysqlCmd = Nothing
         End If
