@@ -36,6 +36,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         ' is rows 0-1, 26Q rows 2-3, 27Q rows 4-5 and 27EQ rows 6-7. Columns 2 to 5 are quarters 1
         ' to 4. The revised row is tested first, so when both boxes are ticked the revised return
         ' is used.
+        str24Q1ReturnType = ""
         If (sprStatus_Sheet1.Cells(1, 2).Value = True) Then
             str24Q1ReturnType = "Revised"
         ElseIf (sprStatus_Sheet1.Cells(0, 2).Value = True) Then
@@ -414,6 +415,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 ' A code without a hyphen is stored unchanged as the section. Only 92A, 92B and
                 ' 92C get a fixed nature text here.
                 strSection = strSectionSrl
+                NatureOfPayment = Nothing
                 If strSectionSrl = "92A" Then
                     NatureOfPayment = "Payment to Govt. Employees other than Union Govt. Employees."
                 ElseIf strSectionSrl = "92B" Then
