@@ -21,6 +21,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
     Private Sub GetForm26QTotalAmtDetail(strSection As String, strNatureOfPayment As String)
         'To Get Form 26Q's Total Amount Field Detail
         Dim myReader As MySqlDataReader
+        Dim exError As Exception = Nothing
         ' From here on, any runtime error jumps to ErrHandler, which shows a message and leaves
         ' through CleanUp. This covers the database calls and the Val conversions. Amounts added
         ' by earlier queries or quarters stay added, so after an error the totals hold only part
@@ -551,12 +552,17 @@ CleanUp:
             myReader.Close()
         End If
         cmd = Nothing
+        If exError IsNot Nothing Then
+            On Error GoTo 0
+            Throw exError
+        End If
         Exit Sub
-' The message names the form and method and adds the error text. Resume CleanUp clears the error
-' state, so the caller sees no failure except the message box. The totals keep whatever was added
-' before the error.
+' The message names the form and method and adds the error text. The error is kept and raised
+' again to the caller once CleanUp has run, so the caller does not take the totals as complete.
+' The totals keep whatever was added before the error.
 ErrHandler:
         MsgBox("Error at frmTDSReportFor3CD : GetForm26QTotalAmtDetail " & vbNewLine & Err.Description, MsgBoxStyle.Information)
+        exError = Err.GetException()
         Resume CleanUp
     End Sub
 #End Region
