@@ -135,7 +135,7 @@ L1:
 
     Private Sub btnPreview_Click(sender As System.Object, e As System.EventArgs) Handles btnPreview.Click
         On Error GoTo L1
-        Call PrintSpreadSheet(sprReturnDetails, strAssesseeName, "/cTDS Return File Details for F.Y. " & frmAssesseeIndex.cboFY.Text & "/n")
+        Call PrintSpreadSheet(sprReturnDetails, strAssesseeName, "/cTDS Return File Details for F.Y. " & cboFY.Text & "/n")
 L0:
         Exit Sub
 L1:
@@ -290,6 +290,9 @@ L1:
                     Dim dirpath As String
                     Upperbound = UBound(strArr)
                     dirpath = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1\Receipt.pdf"
+                    If Not Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1") Then
+                        Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1")
+                    End If
                     If System.IO.File.Exists(dirpath) Then
                         My.Computer.FileSystem.DeleteFile(dirpath)
                     End If
@@ -337,7 +340,10 @@ L1:
         ' There is no time limit. The loop ends only when the URL reaches the password step, or
         ' returns False once the URL is empty.
         While Not dwTDS.Url.Contains("password")
-            If dwTDS.Url = "" Then Return False
+            If dwTDS.Url = "" Then
+                dwTDS.DisposeForDriver(strWebbrowser)
+                Return False
+            End If
             Application.DoEvents()
         End While
         System.Threading.Thread.Sleep(300)
@@ -354,7 +360,10 @@ L1:
                 dwTDS.ClickByXpath("//*[@id='loginMaxAttemptsPopup']/div/div/div[3]/button[2]")
             End If
             If dwTDS.Url.Contains("welcomeScreen") Then dwTDS.ClickByXpath("//*[@id='maincontentid']/app-dashboard-welcome-screen/div/div/button[1]")
-            If dwTDS.Url = "" Then Return False
+            If dwTDS.Url = "" Then
+                dwTDS.DisposeForDriver(strWebbrowser)
+                Return False
+            End If
             Application.DoEvents()
             If dwTDS.GetContent("body").ToString.Contains("Access Denied!") Then dwTDS.ClickByXpath("/html/body/app-root/div[1]/div[4]/app-access-denied/div/div/div[2]/div[3]/a")
         End While
