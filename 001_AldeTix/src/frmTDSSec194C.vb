@@ -72,7 +72,7 @@ Public Class frmTDSSec194C
         ' chosen certificate.
         SignatoryCertificate = Nothing
         If cboSignatoryName.SelectedIndex >= 0 Then
-            Dim store As New X509Store(StoreName.My, StoreLocation.CurrentUser)
+            Using store As New X509Store(StoreName.My, StoreLocation.CurrentUser)
             store.Open(OpenFlags.ReadOnly) ' Open the store in read-only mode
 
             Dim SelectedCertificate As AldeTix.TDSSDModule.CertificateItem
@@ -84,6 +84,7 @@ Public Class frmTDSSec194C
 
                 SignatoryCertificate = FoundCertificate.Item(0)
             End If
+            End Using
 
         End If
     End Sub
