@@ -58,9 +58,9 @@ Public Class frmTracesLink2025
         txtPassword.Text = frmAssesseeIndex.txtTRACESPassword.Text
     End Sub
     Private Sub DownloadConsoFile_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles DownloadConsoFile.LinkClicked
-        ' Any error in this handler, including in showing frmWebView2, is skipped without a
-        ' message.
-        On Error Resume Next
+        ' Any error in this handler, including in showing frmWebView2, is reported to the user
+        ' in a message.
+        On Error GoTo ShowFailed
         ' The licence check comes before the flag is set, so an expired demo leaves every flag
         ' unchanged.
         If LicenseType = License_Type.DEMO_EXPIRED Then
@@ -71,6 +71,9 @@ Public Class frmTracesLink2025
         blnConsoFile = True
         frmWebView2.Show()
         frmWebView2.BringToFront()
+        Exit Sub
+ShowFailed:
+        MsgBox(Err.Description, vbExclamation)
     End Sub
 
     ''' <summary>
