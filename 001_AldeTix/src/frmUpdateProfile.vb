@@ -26,9 +26,9 @@ Public Class frmUpdateProfile
     End Sub
 
     Private Sub btnGetProfileInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGetProfileInfo.Click
-        ' A failed call or a missing element does not stop the handler; only the failing line is
-        ' skipped and the rest still run.
-        On Error Resume Next
+        ' A failed call or a missing Response element is reported and ends the handler; after that,
+        ' a missing field only skips its own line and the rest still run.
+        On Error GoTo err
         Dim objLicenseFile As New GalreRenLicense.GetLicenseFile()
 
         Dim xmlResponse As System.Xml.XmlElement
@@ -39,6 +39,7 @@ Public Class frmUpdateProfile
         ' as is.
         strResponse = xmlResponse.GetElementsByTagName("Response").Item(0).InnerText
         lblResponse.Text = strResponse
+        On Error Resume Next
         Dim cntr As Integer
 
         If strResponse = "Record Found" Then
@@ -51,7 +52,7 @@ Public Class frmUpdateProfile
             mskMobileNo1.Text = xmlResponse.GetElementsByTagName("TPCRNInfo").Item(cntr).Item("MobileNo1").InnerText
 
             txtPrefix2.Text = xmlResponse.GetElementsByTagName("TPCRNInfo").Item(cntr).Item("PrefixCP2").InnerText
-            txtCP2.Text = xmlResponse.GetElementsByTagName("TPCRNInfo").Item(cntr).Item("ContactPerson1").InnerText
+            txtCP2.Text = xmlResponse.GetElementsByTagName("TPCRNInfo").Item(cntr).Item("ContactPerson2").InnerText
             mskMobileNo2.Text = xmlResponse.GetElementsByTagName("TPCRNInfo").Item(cntr).Item("MobileNo2").InnerText
 
             txtSTD.Text = xmlResponse.GetElementsByTagName("TPCRNInfo").Item(cntr).Item("STDNo").InnerText
@@ -67,7 +68,11 @@ Public Class frmUpdateProfile
             txtEmail.Text = xmlResponse.GetElementsByTagName("TPCRNInfo").Item(cntr).Item("EmailID").InnerText
 
             txtNoOfTaxPayer.Text = xmlResponse.GetElementsByTagName("TPCRNInfo").Item(cntr).Item("NoOfTaxPayer").InnerText
-            ' Only the exact text "1" ticks a box, and this branch never unticks one.
+            ' Only the exact text "1" ticks a box; every box is unticked first.
+            chkInterestedInGSTDesktopApp.Checked = False
+            chkInterestedInGSTWebApp.Checked = False
+            chkInterestedInCloudDB.Checked = False
+            chkInstalledTaxProGST.Checked = False
             If xmlResponse.GetElementsByTagName("TPCRNInfo").Item(cntr).Item("InterestedGSTDesktop").InnerText = "1" Then
                 chkInterestedInGSTDesktopApp.Checked = True
             End If
@@ -108,6 +113,11 @@ Public Class frmUpdateProfile
             chkInterestedInCloudDB.Checked = False
             chkInstalledTaxProGST.Checked = False
         End If
+L0:
+        Exit Sub
+err:
+        MsgBox("Error at btnGetProfileInfo_Click " & Err.Description)
+        Resume L0
     End Sub
 
     Private Sub frmUpdateProfile_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
