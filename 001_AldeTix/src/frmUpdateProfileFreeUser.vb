@@ -9,12 +9,12 @@ Public Class frmUpdateProfileFreeUser
         On Error GoTo L1
         Dim IValidate As Match
         'check mobile no is 10 digit
-        IValidate = Regex.Match(txtMobileNo.Text, "[7-9]{1}[0-9]{9}")
+        IValidate = Regex.Match(txtMobileNo.Text, "^[7-9]{1}[0-9]{9}$")
         If IValidate.Success = False Then MsgBox("Invalid Registered Mobile No.") : Exit Sub
 
         'check eMail ID
         IValidate = Regex.Match(txtRegisteredEmail.Text, "([\.a-zA-Z0-9_\-])+@([a-zA-Z0-9_\-])+(([a-zA-Z0-9_\-])*\.([a-zA-Z0-9_\-])+)+")
-        If IValidate.Success = False Then MsgBox("Invalid Registered e-Mail ID") : txtWebsite.Focus() : Exit Sub
+        If IValidate.Success = False Then MsgBox("Invalid Registered e-Mail ID") : txtRegisteredEmail.Focus() : Exit Sub
 
         Dim objGalreRen As New GalreRenLicense.GetLicenseFile
         Dim xmlResponse As System.Xml.XmlElement = objGalreRen.UpdateRegisteredUserProfileRequest(txtMobileNo.Text)
@@ -42,12 +42,12 @@ L1:
         On Error GoTo L1
         Dim IValidate As Match
         'check mobile no is 10 digit
-        IValidate = Regex.Match(txtMobileNo.Text, "[7-9]{1}[0-9]{9}")
+        IValidate = Regex.Match(txtMobileNo.Text, "^[7-9]{1}[0-9]{9}$")
         If IValidate.Success = False Then MsgBox("Invalid Registered Mobile No.") : Exit Sub
 
         'check eMail ID
         IValidate = Regex.Match(txtRegisteredEmail.Text, "([\.a-zA-Z0-9_\-])+@([a-zA-Z0-9_\-])+(([a-zA-Z0-9_\-])*\.([a-zA-Z0-9_\-])+)+")
-        If IValidate.Success = False Then MsgBox("Invalid Registered e-Mail ID") : txtWebsite.Focus() : Exit Sub
+        If IValidate.Success = False Then MsgBox("Invalid Registered e-Mail ID") : txtRegisteredEmail.Focus() : Exit Sub
 
         Dim objGalreRen As New GalreRenLicense.GetLicenseFile
         Dim xmlResponse As System.Xml.XmlElement = objGalreRen.GetRegisteredUserProfile(txtMobileNo.Text)
