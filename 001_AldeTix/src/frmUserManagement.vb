@@ -50,7 +50,7 @@ Err_Label:
         Dim dt As New DataTable
         CheckDatabaseConnection()
         Dim row As Integer
-        Dim sqlstr As String = "Select Distinct LevelName From TDS_UserLevel Order by LevelName"
+        Dim sqlstr As String = "Select Distinct LevelName From TDS_UserLevel Where LevelName<>'Admin' Order by LevelName"
 
         dt = Connect.GetTable(sqlstr)
         cboLevel.Items.Clear()
@@ -420,7 +420,7 @@ Err_Label:
 
     Private Sub AssignUserLevelCombo()
         On Error GoTo Err_Label
-        Dim strsql As String = "Select Distinct LevelName from TDS_UserLevel Order by LevelName"
+        Dim strsql As String = "Select Distinct LevelName from TDS_UserLevel Where LevelName<>'Admin' Order by LevelName"
         Dim dt As DataTable
         dt = Connect.GetTable(strsql)
 
@@ -501,9 +501,17 @@ Err_Label:
         btnSaveUserDetails.BackgroundImage = frmAssesseeIndex.btnImage.BackgroundImage
     End Sub
     Private Sub ToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem1.Click
+        On Error GoTo Err_Label
+        If sprUser_Sheet1.Cells(sprUser_Sheet1.ActiveRowIndex, 1).Text = "Admin" Then Exit Sub
+        If MsgBox("Do you want to delete the selected user?", MsgBoxStyle.Question + vbYesNo) <> vbYes Then Exit Sub
         Dim strSql As String = "Delete From TDS_UserManagement where ID=" & Val(sprUser_Sheet1.Cells(sprUser_Sheet1.ActiveRowIndex, 0).Value).ToString
         Connect.RunSql(strSql)
         ShowMessage("Data Deleted Successfully..")
         sprUser_Sheet1.RemoveRows(sprUser_Sheet1.ActiveRowIndex, 1)
+Exit_Label:
+        Exit Sub
+Err_Label:
+        MsgBox("Error at frmUserManagement : ToolStripMenuItem1_Click " & vbNewLine & Err.Description, MsgBoxStyle.Information)
+        Resume Exit_Label
     End Sub
 End Class
