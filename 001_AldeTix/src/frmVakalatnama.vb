@@ -13,6 +13,7 @@ Public Class frmVakalatnama
     End Sub
 
     Dim blnMarginChange As Boolean
+    Dim blnSaveFailed As Boolean
 
     ''' <summary>
     ''' Copies every field into text objects of the loaded report by name, so each name here must
@@ -99,6 +100,7 @@ L1:
     ''' </summary>
     Private Sub SaveVakalatnama()
         On Error GoTo L1
+        blnSaveFailed = False
         Dim strSql As String
         Dim Objds As New DataSet
         Dim ObjDT As New DataTable
@@ -143,6 +145,7 @@ L1:
 L0:
         Exit Sub
 L1:
+        blnSaveFailed = True
         MsgBox("Error at frmVakalatnama : SaveVakalatnama " & vbNewLine & Err.Description, MsgBoxStyle.Information)
         Resume L0
     End Sub
@@ -183,7 +186,7 @@ L1:
             cboAdvName.Text = IIf(IsDBNull(ObjDT.Rows(0)("AdvName")) = True, "", ObjDT.Rows(0)("AdvName"))
             cboCompany.Text = IIf(IsDBNull(ObjDT.Rows(0)("Company")) = True, "", ObjDT.Rows(0)("Company"))
             cboAdvAddr.Text = IIf(IsDBNull(ObjDT.Rows(0)("AdvAddr")) = True, "", ObjDT.Rows(0)("AdvAddr"))
-            cboAdvCity.Text = IIf(IsDBNull(ObjDT.Rows(0)("AdvCity")) = True, 0, ObjDT.Rows(0)("AdvCity"))
+            cboAdvCity.Text = IIf(IsDBNull(ObjDT.Rows(0)("AdvCity")) = True, "", ObjDT.Rows(0)("AdvCity"))
         End If
 
 L0:
@@ -291,7 +294,7 @@ L1:
         btnSave.Enabled = False
         SaveVakalatnama()
         btnSave.Enabled = True
-        MsgBox("Data Saved Successfully")
+        If Not blnSaveFailed Then MsgBox("Data Saved Successfully")
     End Sub
 
     ''' <summary>
