@@ -146,6 +146,10 @@ Public Class frmWebView2
             Await LoginUsingClipboard(WebView21, txtUsername.Text, txtPassword.Text)
         Catch ex As Exception
             MsgBox("Error during Traces login: " & ex.Message)
+        Finally
+            If navigationCompletedHandler IsNot Nothing AndAlso webView.CoreWebView2 IsNot Nothing Then
+                RemoveHandler webView.CoreWebView2.NavigationCompleted, navigationCompletedHandler
+            End If
         End Try
     End Function
 
