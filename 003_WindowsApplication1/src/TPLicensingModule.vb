@@ -222,12 +222,12 @@ Module RegistryAccess
     Public Function GetKeyValueHKLU(ByVal KeyName As String, ByVal SubKeyEntry As String) As String
         Dim Key As Microsoft.Win32.RegistryKey
         Try
-            Key = Microsoft.Win32.Registry.LocalMachine.CreateSubKey(KeyName)
+            Key = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(KeyName)
             GetKeyValueHKLU = Key.GetValue(SubKeyEntry, "").ToString
         Catch nullex As System.NullReferenceException
             GetKeyValueHKLU = ""
         Finally
-            Key.Close()
+            If Key IsNot Nothing Then Key.Close()
         End Try
     End Function
     Public Function SetKeyValueHKLU(ByVal KeyName As String, ByVal SubKeyEntry As String, ByVal SubKeyValue As String) As Boolean
