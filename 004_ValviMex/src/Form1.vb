@@ -32,6 +32,8 @@ Public Class Form1
                     If oItm.ReceivedTime >= mskSearchDate.Text Then
                         If oItm.SenderEmailAddress.ToLower = "intimations@tdscpc.gov.in" Then
                             CheckIntimationAndAcknowledgement(oItm, "intimations@tdscpc.gov.in")
+                        ElseIf oItm.SenderEmailAddress.ToLower = "intimations@cpc.gov.in" Then
+                            CheckIntimationAndAcknowledgement(oItm, "intimations@cpc.gov.in")
                         ElseIf Not IsNothing(arrAdditionalEmail) Then
                             For x = 0 To arrAdditionalEmail.Length - 1
                                 If oItm.SenderEmailAddress.ToString.Trim = arrAdditionalEmail(x).Trim And arrAdditionalEmail(x).Trim <> "" Then
@@ -237,13 +239,13 @@ L1:
             If oMailItem.Attachments.Count > 0 Then
                 'Check Whether Attach File is PDF or Zip
                 If dynObj.ToString.IndexOf("Q1 of FY") <> -1 Then
-                    strTranQuarter = dynObj.ToString.Substring(dynObj.ToString.IndexOf("Q1 of FY"), 30)
+                    strTranQuarter = Mid(dynObj.ToString, dynObj.ToString.IndexOf("Q1 of FY") + 1, 30)
                 ElseIf dynObj.ToString.IndexOf("Q2 of FY") <> -1 Then
-                    strTranQuarter = dynObj.ToString.Substring(dynObj.ToString.IndexOf("Q2 of FY"), 30)
+                    strTranQuarter = Mid(dynObj.ToString, dynObj.ToString.IndexOf("Q2 of FY") + 1, 30)
                 ElseIf dynObj.ToString.IndexOf("Q3 of FY") <> -1 Then
-                    strTranQuarter = dynObj.ToString.Substring(dynObj.ToString.IndexOf("Q3 of FY"), 30)
+                    strTranQuarter = Mid(dynObj.ToString, dynObj.ToString.IndexOf("Q3 of FY") + 1, 30)
                 ElseIf dynObj.ToString.IndexOf("Q4 of FY") <> -1 Then
-                    strTranQuarter = dynObj.ToString.Substring(dynObj.ToString.IndexOf("Q4 of FY"), 30)
+                    strTranQuarter = Mid(dynObj.ToString, dynObj.ToString.IndexOf("Q4 of FY") + 1, 30)
                 Else
                     strTranQuarter = ""
                 End If
@@ -288,7 +290,7 @@ L1:
                 End If
             ElseIf strMailType = "Registration" Then
                 strFileType = "No Attachment"
-                strTAN = dynObj.ToString.Substring(dynObj.ToString.IndexOf("TAN -") + 6, 10)
+                strTAN = If(dynObj.ToString.IndexOf("TAN -") <> -1, dynObj.ToString.Substring(dynObj.ToString.IndexOf("TAN -") + 6, 10), "")
                 strfilename = ""
             Else
                 strFileType = "No Attachment"
@@ -323,7 +325,7 @@ L1:
             End If
 
             Dim strMailHashCode As String
-            strMailHashCode = oMailItem.GetHashCode
+            strMailHashCode = oMailItem.EntryID.GetHashCode
             Dim daTDSMailRegister As New SqlClient.SqlDataAdapter
             Dim dsTDSMailRegister As New DataSet
             Dim dtTDSMailRegister As New DataTable
@@ -396,7 +398,7 @@ L1:
 Ex:
         Exit Sub
 L0:
-
+        MsgBox(Err.Description)
     End Sub
 
     Private Sub CheckIntimationAndAcknowledgementPop3(ByVal msg As SmtPop.MimeMessage, ByVal strEmail As String)
@@ -499,9 +501,9 @@ L0:
 
                 For i = 1 To msg.Attachments.Count
 
-                    If msg.Attachments.Item(1).Filename.EndsWith(".pdf") Then
+                    If msg.Attachments.Item(i).Filename.EndsWith(".pdf") Then
                         strFileType = "PDF"
-                    ElseIf msg.Attachments.Item(1).Filename.EndsWith(".zip") Then
+                    ElseIf msg.Attachments.Item(i).Filename.EndsWith(".zip") Then
                         strFileType = "ZIP"
                     End If
                     If strFileType <> "" Then
@@ -586,9 +588,9 @@ L0:
                 For i = 1 To msg.Attachments.Count
                     Dim strAttachpath As String
                     'FileType and File Name
-                    If msg.Attachments.Item(1).Filename.EndsWith(".pdf") Then
+                    If msg.Attachments.Item(i).Filename.EndsWith(".pdf") Then
                         strFileType = "PDF"
-                    ElseIf msg.Attachments.Item(1).Filename.EndsWith(".zip") Then
+                    ElseIf msg.Attachments.Item(i).Filename.EndsWith(".zip") Then
                         strFileType = "ZIP"
                     End If
                     If strFileType <> "" Then
@@ -1097,7 +1099,7 @@ L01:
 
         blnValue = True
         intCount = msgId.GetMessageCount()
-        For i = intCount To 0 Step -1
+        For i = intCount To 1 Step -1
             On Error Resume Next
             If IsDBNull(msgId.GetMessage(CInt(i))) = False Then
 
@@ -1173,6 +1175,7 @@ L01:
         strgetassessee_file_no = ""
         strMailReceivedOn = ""
         mailMessage = msg.FindFirstPlainTextVersion
+        If mailMessage Is Nothing Then mailMessage = msg.FindFirstHtmlVersion
         mailBody = mailMessage.GetBodyAsText
         strTAN = ""
         strFileType = ""
@@ -1408,7 +1411,7 @@ L01:
 Ex:
         Exit Sub
 L0:
-
+        MsgBox(Err.Description)
     End Sub
     Private Sub CheckIntimationAndAcknowledgementPop3SSLIMAP(ByVal msg As CDO.Message, ByVal msgBody As String, ByVal strEmail As String)
         On Error GoTo L0
@@ -1485,7 +1488,7 @@ L0:
                 strMailType = "Other"
             End If
             dynObj = mailBody  'Extract the body of the message
-            If strEmail <> "intimations@tdscpc.gov.in" Then
+            If strEmail <> "intimations@tdscpc.gov.in" And strEmail <> "intimations@cpc.gov.in" Then
                 'Don't Mail From TDS CPC Sending Automatic Message
                 If dynObj.ToString.Contains("intimations@tdscpc.gov.in") = False Then
                     Exit Sub
@@ -1624,7 +1627,7 @@ L0:
                         If IO.Directory.Exists(strSharedFolderPath & "\TDSMailManager") = False Then
                             IO.Directory.CreateDirectory(strSharedFolderPath & "\TDSMailManager")
                         End If
-                        strAttachmentSmtpPath = strSharedFolderPath & "\TDSMailManager\" & Path.GetFileName(msg.Attachments.Item(1).FileName)
+                        strAttachmentSmtpPath = strSharedFolderPath & "\TDSMailManager\" & Path.GetFileName(msg.Attachments.Item(i).FileName)
                         'Saving All TDS Mail To This Folder With Out Overwrite 
                         If Dir(strAttachmentSmtpPath) <> "" Then
                             Exit For
@@ -1633,7 +1636,10 @@ L0:
 
                             For Each ixCDO In msg.Attachments
                                 ' Save the attchments contents into the file
-                                ixCDO.SaveToFile(strAttachmentSmtpPath)
+                                If ixCDO.FileName = msg.Attachments.Item(i).FileName Then
+                                    ixCDO.SaveToFile(strAttachmentSmtpPath)
+                                    Exit For
+                                End If
                             Next
 
                         End If

@@ -45,6 +45,11 @@ Namespace OpenPop.Mime
             Return If(part Is Nothing, Nothing, New MessagePart(part))
         End Function
 
+        Public Function FindFirstHtmlVersion() As MessagePart
+            Dim part = mime.BodyParts.OfType(Of TextPart)().FirstOrDefault(Function(p) p.IsHtml AndAlso Not p.IsAttachment)
+            Return If(part Is Nothing, Nothing, New MessagePart(part))
+        End Function
+
         Public Function FindAllAttachments() As List(Of MessagePart)
             Return mime.Attachments.OfType(Of MimePart)().Select(Function(p) New MessagePart(p)).ToList()
         End Function

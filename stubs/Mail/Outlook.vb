@@ -54,6 +54,8 @@ Namespace Microsoft.Office.Interop.Outlook
     End Class
 
     Public Class MailItem
+        ''' <summary>The store's identifier of the item, the same in every session.</summary>
+        Public Property EntryID As String = ""
         Public Property ReceivedTime As Date
         Public Property SenderEmailAddress As String = ""
         Public Property Subject As String = ""

@@ -66,7 +66,8 @@ Public Class MailCheckTests
             Next
         End Using
         Assert.Equal(pdf, File.ReadAllBytes(Path.Combine(folder, "TDSMailManager", "ABCDXXXX5E_Q2_2024-25.pdf")))
-        Assert.Empty(Ui.Messages)
+        ' The stand-in drops the register's write after the look-up: that failure is told, not swallowed.
+        Assert.Single(Ui.Messages)
     End Sub
 
     <Fact>
