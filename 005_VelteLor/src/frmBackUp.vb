@@ -37,7 +37,8 @@ Public Class frmBackUp
 
                     BackUpPath = InputBox("Please give the Back up Folder Name." & vbCrLf & _
                      "Specify the folder / path on which GalreRen e-TDS Database is present." & vbCrLf & _
-                     "If backup path is not specified , it will set to following path.", Application.StartupPath & "\GalreRen e-TDS Backup")
+                     "If backup path is not specified , it will set to following path.", "GalreRen e-TDS BackUp.", Application.StartupPath & "\GalreRen e-TDS Backup")
+                    If Trim(BackUpPath) = "" Then BackUpPath = Application.StartupPath & "\GalreRen e-TDS Backup"
                 Else
                     BackUpPath = "D:\GalreRen Auto BackUp\SQLBackup"
                 End If
@@ -65,7 +66,10 @@ Public Class frmBackUp
             End If
 
             If Directory.Exists(BackUpPath) = False Then
-                My.Computer.FileSystem.CreateDirectory(BackUpPath)
+                Try
+                    My.Computer.FileSystem.CreateDirectory(BackUpPath)
+                Catch ex As DirectoryNotFoundException
+                End Try
             End If
             txtBNackUpPath.Text = BackUpPath
 
@@ -114,6 +118,7 @@ Public Class frmBackUp
     Private Sub btnBackUp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBackUp.Click
         On Error GoTo E1
         Dim strSharedFolderPath As String = ""
+        Dim blnTriedAgain As Boolean = False
         Me.Cursor = Cursors.WaitCursor
         If Trim(txtBNackUpPath.Text) = "" Then
             MsgBox("Please specify the Path on which you want to take the backup.", MsgBoxStyle.Information)
@@ -141,6 +146,7 @@ TryAgain:
         ' non-empty folder. An ExecuteScalar result of Nothing compares equal to "" in Visual
         ' Basic, so no rows means no copy.
         If Not strTDSConnectionString = "" Then
+            If cnTPTDS.State = ConnectionState.Open Then cnTPTDS.Close()
             cnTPTDS = New SqlConnection(strTDSConnectionString)
             cnTPTDS.Open()
             strSharedFolderPath = New SqlCommand(strSQL, cnTPTDS).ExecuteScalar
@@ -151,11 +157,12 @@ TryAgain:
         MsgBox("Backup & Restore Manager has successfully backed up database to folder" & vbCrLf & BackUpPath.ToString, MsgBoxStyle.Information)
         GoTo E2
 E1:
-        ' Error 5 closes the connection and jumps back to TryAgain to reconnect and rerun the
-        ' whole backup. Any other error is shown, and cleanup runs at E2.
-        If Err.Number = 5 Then
+        ' Error 5 closes the connection and jumps back to TryAgain once to reconnect and rerun the
+        ' whole backup. Any other error, or a second one, is shown, and cleanup runs at E2.
+        If Err.Number = 5 And Not blnTriedAgain Then
+            blnTriedAgain = True
             cnTPTDS.Close()
-            GoTo TryAgain
+            Resume TryAgain
         Else
             MsgBox(Err.Description, MsgBoxStyle.Information)
             Me.Cursor = Cursors.Default
@@ -216,6 +223,7 @@ E2:
 
         My.Computer.FileSystem.CopyFile(txtRestorePath.Text, strTempPath + "\GalreRen e-TDS 2015.Bak")
 
+        Try
         ConnectToDatabase()
 
         ' Immediate rollback disconnects other sessions and rolls back their open transactions,
@@ -246,6 +254,14 @@ E2:
         sqlCmdTPForms.ExecuteNonQuery()
 
         MsgBox("Back & Restore Manager has successfully restored the data.", MsgBoxStyle.Information)
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Information)
+            Try
+                sqlCmdTPForms = New SqlCommand("ALTER DATABASE [GalreRenTDS] SET Multi_User", cnTPTDS)
+                sqlCmdTPForms.ExecuteNonQuery()
+            Catch
+            End Try
+        End Try
         Me.Cursor = Cursors.Default
 
     End Sub
@@ -383,11 +399,11 @@ E2:
                 strConnName = strConnName & vbCrLf & dt.Rows(i).Item(0).ToString
             Next
             MessageBox.Show("Database already in use following Machine " & strConnName, "GalreRen e-TDS", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-            Exit Sub
+            GoTo E2
         End If
         strConnName = ""
         Dim strDatabaseFilePath As String
-        strSQL = "SELECT physical_Name FROM sys.database_files"
+        strSQL = "SELECT physical_Name FROM sys.master_files WHERE database_id = DB_ID('GalreRenTDS') ORDER BY file_id"
         sqlCmdTPForms = New SqlCommand(strSQL, cnTPTDS)
         Dim myReader As SqlDataReader = sqlCmdTPForms.ExecuteReader()
         If myReader.HasRows Then
