@@ -680,7 +680,7 @@ Partial Class FormNo11FirmRegisteration
         Me.sprPerticularsOfFirm_Sheet1.RowHeader.DefaultStyle.BackColor = System.Drawing.Color.Transparent
         Me.sprPerticularsOfFirm_Sheet1.RowHeader.DefaultStyle.Parent = "RowHeaderDefault"
         Me.sprPerticularsOfFirm_Sheet1.SelectionBackColor = System.Drawing.Color.White
-        Me.sprPerticularsOfFirm_Sheet1.SelectionForeColor = System.Drawing.Color.White
+        Me.sprPerticularsOfFirm_Sheet1.SelectionForeColor = System.Drawing.Color.Black
         Me.sprPerticularsOfFirm_Sheet1.ReferenceStyle = FarPoint.Win.Spread.Model.ReferenceStyle.A1
         '
         'Label20
