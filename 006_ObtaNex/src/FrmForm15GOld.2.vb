@@ -73,7 +73,7 @@ Partial Public Class FrmForm15GOld
                     Report.SetCrText(Report.ReportToView, "txtNoOfShares" & i + 1, Val(sprShares_Sheet1.Cells(i, 0).Value))
                     Report.SetCrText(Report.ReportToView, "txtClass" & i + 1, sprShares_Sheet1.Cells(i, 1).Text)
                     Report.SetCrText(Report.ReportToView, "txtFaceValue" & i + 1, Val(sprShares_Sheet1.Cells(i, 2).Value))
-                    Report.SetCrText(Report.ReportToView, "txtDistinctiveShare" & i + 1, Val(sprShares_Sheet1.Cells(i, 3).Value))
+                    Report.SetCrText(Report.ReportToView, "txtDistinctiveShare" & i + 1, sprShares_Sheet1.Cells(i, 3).Text)
                     Report.SetCrText(Report.ReportToView, "txtDate" & i + 1, sprShares_Sheet1.Cells(i, 4).Text)
                 Next
             End If
@@ -139,7 +139,7 @@ Partial Public Class FrmForm15GOld
                     Report.SetCrText(Report.ReportToView, "txtNameAddrOfMutualFund" & i + 1, sprUnits_Sheet1.Cells(i, 0).Text)
                     Report.SetCrText(Report.ReportToView, "txtUnitsNo" & i + 1, Val(sprUnits_Sheet1.Cells(i, 1).Value))
                     Report.SetCrText(Report.ReportToView, "txtUnitsClass" & i + 1, sprUnits_Sheet1.Cells(i, 2).Text)
-                    Report.SetCrText(Report.ReportToView, "txtUnitsDistinctiveNo" & i + 1, Val(sprUnits_Sheet1.Cells(i, 3).Value))
+                    Report.SetCrText(Report.ReportToView, "txtUnitsDistinctiveNo" & i + 1, sprUnits_Sheet1.Cells(i, 3).Text)
                     Report.SetCrText(Report.ReportToView, "txtUnitsIncome" & i + 1, Val(sprUnits_Sheet1.Cells(i, 4).Value))
                 Next
             End If
