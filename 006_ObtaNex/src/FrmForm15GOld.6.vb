@@ -84,9 +84,9 @@ Partial Public Class FrmForm15GOld
             Else
                 cmbStatus2.SelectedIndex = -1
             End If
-            ' This overwrites the value read from DeclarationDate above, so the field ends up
-            ' showing DateofDeclaration2. It is empty when that column is null.
-            txtDateofdeclaration.Text = IIf(IsDBNull(dt.Rows(0)("DateofDeclaration2")), "", dt.Rows(0)("DateofDeclaration2"))
+            ' DateofDeclaration2 is shown only when DeclarationDate above gave no value, so the
+            ' stored declaration date is kept.
+            If txtDateofdeclaration.Text = "" Then txtDateofdeclaration.Text = IIf(IsDBNull(dt.Rows(0)("DateofDeclaration2")), "", dt.Rows(0)("DateofDeclaration2"))
             txtplace.Text = IIf(IsDBNull(dt.Rows(0)("Place1")), "", dt.Rows(0)("Place1"))
 
             ' Schedule flags are stored in two forms. Without MySQL the column is compared with
