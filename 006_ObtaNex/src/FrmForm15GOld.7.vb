@@ -274,6 +274,10 @@ L1:
         End If
         ' A new ReportDocument is created on every preview. Populate15G fills this new instance
         ' and not the report from an earlier preview.
+        If ReportToView IsNot Nothing Then
+            ReportToView.Close()
+            ReportToView.Dispose()
+        End If
         ReportToView = Nothing
         ReportToView = New CrystalDecisions.CrystalReports.Engine.ReportDocument
         ' The report file is loaded from a Reports folder under the startup path. If it is
