@@ -256,7 +256,8 @@ Partial Module GalreRen_TDS
                     strWord = "Nine"
             End Select
         ElseIf intNumDigits = 3 Then
-            strWord = AmtPartToWords(Val(strFigure)) & " Hundred " & AmtPartToWords(Val(strRemaining))
+            strWord = AmtPartToWords(Val(strFigure)) & " Hundred"
+            If Val(strRemaining) <> 0 Then strWord = strWord & " " & AmtPartToWords(Val(strRemaining))
         Else
             Select Case Amt
                 Case 11
@@ -343,7 +344,7 @@ Exit_Function:
             Dim converter As Syncfusion.DocToPDFConverter.DocToPDFConverter = New Syncfusion.DocToPDFConverter.DocToPDFConverter()
             Dim pdfDoc As Syncfusion.Pdf.PdfDocument = New Syncfusion.Pdf.PdfDocument()
             pdfDoc = converter.ConvertToPDF(pdffile)
-            pdfPath = pdffile.Replace(".doc", ".pdf")
+            pdfPath = Path.ChangeExtension(pdffile, ".pdf")
             pdfDoc.Save(pdfPath)
             pdfDoc.Close()
             File.Delete(pdffile)
