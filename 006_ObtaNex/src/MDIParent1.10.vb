@@ -35,7 +35,7 @@ Partial Public Class MDIParent1
                     frmChallan285.BringToFront()
                     frmChallan285.btnBankMaster.Enabled = False
                     frmChallan285.btnDelete.Enabled = False
-                    frmChallan284.btnEPayment.Enabled = False
+                    frmChallan285.btnEPayment.Enabled = False
                     frmChallan285.btnEPaymentWeb.Enabled = False
                     frmChallan285.btnNew.Enabled = False
                     frmChallan285.btnPreview.Enabled = False
