@@ -43,6 +43,7 @@ Partial Public Class MDIParent1
                         ' backup.
                         If (strPermissionName = "No") Then
                             On Error Resume Next
+                            AutoRunMailManager("Close")
                             Application.Exit()
                             Exit Sub
                         End If
@@ -67,6 +68,7 @@ Partial Public Class MDIParent1
             End
         Else
             AddUpdateApplicationSetting("LastSeenDateTime", DateTime.Now)
+            blnExitFromExitButton = False
             e.Cancel = True
             Exit Sub
         End If
