@@ -362,16 +362,16 @@ Partial Module GalreRen_TDS
                             End If
 
                             If intIntDepBalDedMonFromDeduct > 0 Then
-                                ' The month count and dblInterest add to the payment-to-deduction
-                                ' part. dbl1PerctInterest receives only this portion.
+                                ' The month count, dblInterest and dbl1PerctInterest add to the
+                                ' payment-to-deduction part.
                                 int1PerctIntMon = int1PerctIntMon + intIntDepBalDedMonFromDeduct
                                 dblInterest = dblInterest + (intIntDepBalDedMonFromDeduct * dblTDSAmt * 0.01)
-                                dbl1PerctInterest = intIntDepBalDedMonFromDeduct * dblTDSAmt * 0.01
+                                dbl1PerctInterest = dbl1PerctInterest + (intIntDepBalDedMonFromDeduct * dblTDSAmt * 0.01)
                             End If
 
                             ' This counts months after the cutoff up to the challan month at 1.5%.
-                            ' For example, a challan in month 9 of the cutoff year gives 9 - 6 + 1
-                            ' = 4. A challan in the cutoff month itself gives a negative count,
+                            ' For example, a challan in month 9 of the cutoff year gives 9 - 6
+                            ' = 3. A challan in the cutoff month itself gives a negative count,
                             ' and nothing is charged.
                             If intFromYear = intChalMonth And strChalDateYear = yrFlowFrom2PerctIntDate Then
                                 If Val(strChalDateYear) > Val(yrFlowFrom2PerctIntDate) Then
@@ -382,15 +382,15 @@ Partial Module GalreRen_TDS
                             Else
                                 If intChalDay > intFlowDay Then
                                     If Val(strChalDateYear) > Val(yrFlowFrom2PerctIntDate) Then
-                                        int1andHalfPercentIntDedChal = intChalMonth + 12 * (Val(strChalDateYear) - Val(yrFlowFrom2PerctIntDate)) - intFromYear + 1
+                                        int1andHalfPercentIntDedChal = intChalMonth + 12 * (Val(strChalDateYear) - Val(yrFlowFrom2PerctIntDate)) - intFromYear
                                     Else
-                                        int1andHalfPercentIntDedChal = intChalMonth - intFromYear + 1
+                                        int1andHalfPercentIntDedChal = intChalMonth - intFromYear
                                     End If
                                 Else
                                     If Val(strChalDateYear) > Val(yrFlowFrom2PerctIntDate) Then
-                                        int1andHalfPercentIntDedChal = intChalMonth + 12 * (Val(strChalDateYear) - Val(yrFlowFrom2PerctIntDate)) - intFromYear + 1
+                                        int1andHalfPercentIntDedChal = intChalMonth + 12 * (Val(strChalDateYear) - Val(yrFlowFrom2PerctIntDate)) - intFromYear
                                     Else
-                                        int1andHalfPercentIntDedChal = intChalMonth - intFromYear + 1
+                                        int1andHalfPercentIntDedChal = intChalMonth - intFromYear
                                     End If
                                 End If
                             End If
@@ -644,7 +644,7 @@ Partial Module GalreRen_TDS
                             If intIntDepBalDedMonFromDeduct > 0 Then
                                 dblInterest = dblInterest + (intIntDepBalDedMonFromDeduct * dblTDSAmt * 0.01)
                                 int1PerctIntMon = int1PerctIntMon + intIntDepBalDedMonFromDeduct
-                                dbl1PerctInterest = intIntDepBalDedMonFromDeduct * dblTDSAmt * 0.01
+                                dbl1PerctInterest = dbl1PerctInterest + (intIntDepBalDedMonFromDeduct * dblTDSAmt * 0.01)
                             End If
 
                             ' This branch counts the 1.5% months from the month after the cutoff
