@@ -39,8 +39,8 @@ Partial Module GalreRen_TDS
         strFileName = objSaveFileDialog.FileName
         If Trim(strFileName) <> "" Then
             strFileName = My.Computer.FileSystem.GetName(strFileName)
-            ' Only the text before the first dot is kept, so "Tax.Q1.xls" is saved as "Tax.xls".
-            strFileName = Split(strFileName, ".")(0)
+            ' Only a trailing .xls extension is dropped, so "Tax.Q1.xls" is saved as "Tax.Q1.xls".
+            If System.IO.Path.GetExtension(strFileName).ToLower() = ".xls" Then strFileName = System.IO.Path.GetFileNameWithoutExtension(strFileName)
         End If
 
         ' Rename raises an error when the target exists, so any older .xls of that name is removed
