@@ -146,8 +146,8 @@ Partial Module GalreRen_TDS
                         ' lowercase PAN never matches "F", "P", "H" or "C" here or in the other
                         ' sections. Form 27Q skips the placeholder block at the top, so
                         ' "PANINVALID", "PANNOTAVBL" and "PANAPPLIED" arrive with "I", "N" and "A"
-                        ' and take the other slabs. An empty PAN raises an error at this line.
-                        If strPAN.Substring(3, 1) = "F" Or strStatus = "Co-operative Society" Then
+                        ' and take the other slabs, as does an empty PAN.
+                        If strPAN <> "" AndAlso strPAN.Substring(3, 1) = "F" Or strStatus = "Co-operative Society" Then
                             If dblAmtPay > 10000000 Then
                                 dblRate = 34.944
                                 blnEduCess = True
@@ -1265,10 +1265,14 @@ Partial Module GalreRen_TDS
                                 End If
                             End If
                         Else
-                            ' An empty PAN takes neither branch here. dblRate stays at 0 and the
-                            ' flags keep the values passed in. A non-empty PAN shorter than four
-                            ' characters raises an error at the next test.
+                            ' An empty PAN gets the base-30 rate with cess and no surcharge. A
+                            ' non-empty PAN shorter than four characters raises an error at the
+                            ' next test.
                             If strPAN = "" Then
+                                dblRate = 31.2
+                                blnEduCess = True
+                                blnSC = False
+                                dblSCRate = 0
                             Else
                                 If strPAN.Substring(3, 1) = "F" Or strStatus = "Co-operative Society" Then
                                     If dblAmtPay > 10000000 Then
@@ -1649,9 +1653,9 @@ Partial Module GalreRen_TDS
         ' This block runs after the section Select. For Form 27Q from 2024-2025, it overrides the
         ' rate of any section when strNatureOfPayment contains one of the two texts. Contains is
         ' used, not equality, so longer descriptions that include either text also match. dblRate
-        ' is a flat 12.5 on or after 23/07/2024, and a flat 10 before that or with no valid date,
-        ' whatever the amount or status. Only the flags vary by slab. The same four-character PAN
-        ' rule applies at the firm test, so an empty PAN raises an error there.
+        ' uses base 12.5 on or after 23/07/2024, and base 10 before that or with no valid date,
+        ' with surcharge and cess folded in by slab as in the other tables. The same four-character PAN
+        ' rule applies at the firm test, where an empty PAN takes the other slabs.
         If strForm = "27Q" Then
             If strFY >= "2024-2025" Then
                 If strNatureOfPayment.Contains("Income from units (including long-term capital gains on transfer of such units) to an offshore fund") Or strNatureOfPayment.Contains("Income from foreign currency bonds or GDR (including long-term capital gains on transfer of such bonds) (not being dividend)") Then
@@ -1662,62 +1666,62 @@ Partial Module GalreRen_TDS
                     If IsDate(strPaymentDate) AndAlso CDate(strPaymentDate) >= CDate("23/07/2024") Then
                         If strStatus = "Foreign Company" Then
                             If dblAmtPay > 100000000 Then
-                                dblRate = 12.5
+                                dblRate = 13.65
                                 blnEduCess = True
                                 blnSC = True
                                 dblSCRate = 0.05
                             Else
                                 If dblAmtPay > 10000000 Then
-                                    dblRate = 12.5
+                                    dblRate = 13.26
                                     blnEduCess = True
                                     blnSC = True
                                     dblSCRate = 0.02
                                 Else
-                                    dblRate = 12.5
+                                    dblRate = 13.0
                                     blnEduCess = True
                                     blnSC = False
                                     dblSCRate = 0.0
                                 End If
                             End If
                         Else
-                            If strPAN.Substring(3, 1) = "F" Or strStatus = "Co-operative Society" Then
+                            If strPAN <> "" AndAlso strPAN.Substring(3, 1) = "F" Or strStatus = "Co-operative Society" Then
                                 If dblAmtPay > 10000000 Then
-                                    dblRate = 12.5
+                                    dblRate = 14.56
                                     blnEduCess = True
                                     blnSC = True
                                     dblSCRate = 0.12
                                 Else
-                                    dblRate = 12.5
+                                    dblRate = 13.0
                                     blnEduCess = True
                                     blnSC = False
                                     dblSCRate = 0.0
                                 End If
                             Else
                                 If dblAmtPay > 50000000 And strFY >= "2019-2020" Then
-                                    dblRate = 12.5
+                                    dblRate = 17.81
                                     blnEduCess = True
                                     blnSC = True
                                     dblSCRate = 0.37
                                 Else
                                     If dblAmtPay > 20000000 And strFY >= "2019-2020" Then
-                                        dblRate = 12.5
+                                        dblRate = 16.25
                                         blnEduCess = True
                                         blnSC = True
                                         dblSCRate = 0.25
                                     Else
                                         If dblAmtPay > 10000000 Then
-                                            dblRate = 12.5
+                                            dblRate = 14.95
                                             blnEduCess = True
                                             blnSC = True
                                             dblSCRate = 0.15
                                         Else
                                             If dblAmtPay > 5000000 Then
-                                                dblRate = 12.5
+                                                dblRate = 14.3
                                                 blnEduCess = True
                                                 blnSC = True
                                                 dblSCRate = 0.1
                                             Else
-                                                dblRate = 12.5
+                                                dblRate = 13.0
                                                 blnEduCess = True
                                                 blnSC = False
                                                 dblSCRate = 0.0
@@ -1730,62 +1734,62 @@ Partial Module GalreRen_TDS
                     Else
                         If strStatus = "Foreign Company" Then
                             If dblAmtPay > 100000000 Then
-                                dblRate = 10.0
+                                dblRate = 10.92
                                 blnEduCess = True
                                 blnSC = True
                                 dblSCRate = 0.05
                             Else
                                 If dblAmtPay > 10000000 Then
-                                    dblRate = 10.0
+                                    dblRate = 10.608
                                     blnEduCess = True
                                     blnSC = True
                                     dblSCRate = 0.02
                                 Else
-                                    dblRate = 10.0
+                                    dblRate = 10.4
                                     blnEduCess = True
                                     blnSC = False
                                     dblSCRate = 0.0
                                 End If
                             End If
                         Else
-                            If strPAN.Substring(3, 1) = "F" Or strStatus = "Co-operative Society" Then
+                            If strPAN <> "" AndAlso strPAN.Substring(3, 1) = "F" Or strStatus = "Co-operative Society" Then
                                 If dblAmtPay > 10000000 Then
-                                    dblRate = 10.0
+                                    dblRate = 11.648
                                     blnEduCess = True
                                     blnSC = True
                                     dblSCRate = 0.12
                                 Else
-                                    dblRate = 10.0
+                                    dblRate = 10.4
                                     blnEduCess = True
                                     blnSC = False
                                     dblSCRate = 0.0
                                 End If
                             Else
                                 If dblAmtPay > 50000000 And strFY >= "2019-2020" Then
-                                    dblRate = 10.0
+                                    dblRate = 14.248
                                     blnEduCess = True
                                     blnSC = True
                                     dblSCRate = 0.37
                                 Else
                                     If dblAmtPay > 20000000 And strFY >= "2019-2020" Then
-                                        dblRate = 10.0
+                                        dblRate = 13
                                         blnEduCess = True
                                         blnSC = True
                                         dblSCRate = 0.25
                                     Else
                                         If dblAmtPay > 10000000 Then
-                                            dblRate = 10.0
+                                            dblRate = 11.96
                                             blnEduCess = True
                                             blnSC = True
                                             dblSCRate = 0.15
                                         Else
                                             If dblAmtPay > 5000000 Then
-                                                dblRate = 10.0
+                                                dblRate = 11.44
                                                 blnEduCess = True
                                                 blnSC = True
                                                 dblSCRate = 0.1
                                             Else
-                                                dblRate = 10.0
+                                                dblRate = 10.4
                                                 blnEduCess = True
                                                 blnSC = False
                                                 dblSCRate = 0.0
