@@ -236,7 +236,7 @@ Err_Renamed:
 
             ' A certificate with either validity date blank applies to any deduction date.
             If strValidFrom = "" Or strValidTo = "" Then
-                strReason = Left(dtDecl.Rows(0)("Reason"), 1)
+                strReason = Left(dtDecl.Rows(0)("Reason").ToString(), 1)
                 strCertNo = dtDecl.Rows(0)("CertNo").ToString().Trim
             Else
                 If IsDate(strValidFrom) And IsDate(strValidTo) And IsDate(strDeductionDate) Then
@@ -301,6 +301,7 @@ Err_Renamed:
             ' Lines shorter than ten characters are used whole as the key, so an empty line
             ' matches the empty string here and is skipped without being written to any file.
             If strAllCode.Contains(strPAN) Then
+                blnStatus = True
             Else
                 If strInValidPAN.Contains(strPAN) Then
                     blnStatus = False
@@ -318,6 +319,7 @@ Err_Renamed:
             If blnStatus = True Then
                 If strAllCode.Contains(strPAN) = False Then
                     PrintLine(5, strPANString)
+                    strAllCode = strAllCode & "^" & strPAN
                 End If
             Else
                 ' An invalid PAN that was already recorded is written only once to
@@ -615,12 +617,16 @@ Err_Renamed:
         If strOpenClose = "Open" Or strOpenClose = "Close" Then
             If CheckTableExist("TDS_TDSMailManager") = True Then
                 Dim strSQL As String
-                Dim sdrOW As SqlDataReader
+                Dim sdrOW As System.Data.IDataReader
                 Dim sqlComm As New SqlCommand
                 strSQL = "Select AutoRunText From [TDS_TDSMailManager]"
 
-                sqlComm = New SqlCommand(strSQL, cnTPTDS)
-                sdrOW = sqlComm.ExecuteReader()
+                If blnIsMySql Then
+                    sdrOW = GetReaderMysql("Select AutoRunText From TDS_TDSMailManager")
+                Else
+                    sqlComm = New SqlCommand(strSQL, cnTPTDS)
+                    sdrOW = sqlComm.ExecuteReader()
+                End If
                 If sdrOW.Read = True Then
                     ' If the mail manager is already running on this computer, no second instance
                     ' is started.
