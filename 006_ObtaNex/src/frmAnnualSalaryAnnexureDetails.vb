@@ -414,15 +414,15 @@ ErrHandler:
         On Error GoTo ErrHandler
 
         ' Clears the hidden IDs in every row, all of columns 1 to 5 from row 13 down, and the
-        ' amounts of rows 0-2 and 4-9, plus qualifying amounts in rows 8-9. Section codes and
+        ' amounts of rows 0-2 and 4-11, plus qualifying amounts in rows 8-9. Section codes and
         ' descriptions of the fixed rows are kept. Row 3 is skipped because its columns 3 and 5
         ' hold the 80C+80CCC+80CCD(1) sum formulas.
         sprChapVIADetails_Sheet1.ClearRange(0, 0, sprChapVIADetails_Sheet1.NonEmptyRowCount, 1, True)
         sprChapVIADetails_Sheet1.ClearRange(13, 1, sprChapVIADetails_Sheet1.NonEmptyRowCount, 5, True)
         sprChapVIADetails_Sheet1.ClearRange(0, 3, 3, 1, True)
         sprChapVIADetails_Sheet1.ClearRange(0, 5, 3, 1, True)
-        sprChapVIADetails_Sheet1.ClearRange(4, 3, 6, 1, True)
-        sprChapVIADetails_Sheet1.ClearRange(4, 5, 6, 1, True)
+        sprChapVIADetails_Sheet1.ClearRange(4, 3, 8, 1, True)
+        sprChapVIADetails_Sheet1.ClearRange(4, 5, 8, 1, True)
         sprChapVIADetails_Sheet1.ClearRange(8, 4, 2, 1, True)
 
         Dim StrTable As String = "TDS_ComputationChapVIDetails_" & lblFY.Text.Replace("-", "_")
@@ -442,6 +442,9 @@ ErrHandler:
                     intRow = 2
                 Case "80CCE"
                     intRow = 3
+                    ' Row 3 amounts are sum formulas, so only the stored ID is taken back.
+                    sprChapVIADetails_Sheet1.Cells(intRow, 0).Text = dr.Item("ID").ToString
+                    Continue For
                 Case "80CCD(1B)"
                     intRow = 4
                 Case "80CCD(2)"
@@ -683,6 +686,7 @@ ErrHandler:
         Else
             sprOtherExemptUnderSec10_Sheet1.RowCount = 15
         End If
+        CalculateOtherExemptTotalUnderSection10()
 L1:
         Exit Sub
 ErrHandler:
