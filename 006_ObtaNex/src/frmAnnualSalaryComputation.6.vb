@@ -211,9 +211,10 @@ Partial Public Class frmAnnualSalaryComputation
             sprEntry_Sheet1.Cells(1, 5).Value = 0 'EDUCATION CESS
             sprEntry_Sheet1.Cells(9, 5).Text = "Yes"
         Else
-            ' Cess is 3% of payable tax plus surcharge. Example: 20000 payable and 1000 surcharge
-            ' give 630.
-            sprEntry_Sheet1.Cells(1, 5).Value = Math.Round((STaxFinal + STaxSC) * 0.03) 'EDUCATION CESS
+            ' Cess is 3% of payable tax plus surcharge, or 4% from 2018-2019 on. Example: 20000
+            ' payable and 1000 surcharge give 630 at 3%.
+            Dim rCessRate As Double = IIf(lblFY.Text.Substring(0, 4) >= "2018", 0.04, 0.03)
+            sprEntry_Sheet1.Cells(1, 5).Value = Math.Round((STaxFinal + STaxSC) * rCessRate) 'EDUCATION CESS
             sprEntry_Sheet1.Cells(9, 5).Text = "No"
         End If
 L0:     Exit Sub
