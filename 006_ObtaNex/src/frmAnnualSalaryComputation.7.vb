@@ -170,8 +170,10 @@ Partial Public Class frmAnnualSalaryComputation
                     Case 5
                         If sprEntry_Sheet1.Cells(10, 7).Text = "Y" Then
                             sprEntry_Sheet1.Cells(6, 9).Value = Val(sprEntry_Sheet1.Cells(4, 3).Value) + Val(sprEntry_Sheet1.Cells(5, 9).Value)
+                            sprEntry_Sheet1.Cells(7, 5).Value = Val(sprEntry_Sheet1.Cells(5, 5).Value) + Val(sprEntry_Sheet1.Cells(6, 5).Value) + Val(sprEntry_Sheet1.Cells(5, 9).Value)
                         Else
                             sprEntry_Sheet1.Cells(6, 9).Value = 0
+                            sprEntry_Sheet1.Cells(7, 5).Value = Val(sprEntry_Sheet1.Cells(5, 5).Value) + Val(sprEntry_Sheet1.Cells(6, 5).Value)
                         End If
                     Case 9
                         If sprEntry_Sheet1.Cells(10, 7).Text = "Y" Then
@@ -255,8 +257,17 @@ MyError:
             Dim lngCnt As Long = 0
             ' Only rows with an ID above 0 are deleted from the table. Other selected rows stay in
             ' the grid.
+            Dim lstRows As New System.Collections.Generic.List(Of Integer)
             For i = 0 To sprTransDetails_Sheet1.SelectionCount - 1
-                lngID = Val(sprTransDetails_Sheet1.Cells(sprTransDetails_Sheet1.GetSelection(i).Row, 0).Value)
+                Dim crSel As FarPoint.Win.Spread.Model.CellRange = sprTransDetails_Sheet1.GetSelection(i)
+                For intRow As Integer = crSel.Row To crSel.Row + crSel.RowCount - 1
+                    If Not lstRows.Contains(intRow) Then lstRows.Add(intRow)
+                Next
+            Next
+            lstRows.Sort()
+            lstRows.Reverse()
+            For Each intDelRow As Integer In lstRows
+                lngID = Val(sprTransDetails_Sheet1.Cells(intDelRow, 0).Value)
                 If lngID > 0 Then
                     Dim strSql As String = ""
                     ' This is the annual transaction table, not the quarterly table summed in
@@ -264,7 +275,7 @@ MyError:
                     Dim strTransTable As String = "TDS_AnnualSalaryTDSTransaction_" & lblFY.Text
                     strSql = "Delete From " & strTransTable & " Where ID=" & lngID
                     RunSql(strSql)
-                    sprTransDetails_Sheet1.RemoveRows(sprTransDetails_Sheet1.GetSelection(i).Row, 1)
+                    sprTransDetails_Sheet1.RemoveRows(intDelRow, 1)
                 End If
             Next
             ' Shown whenever Yes was chosen, even when no row was deleted.
