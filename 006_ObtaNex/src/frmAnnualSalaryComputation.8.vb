@@ -7,7 +7,7 @@ Partial Public Class frmAnnualSalaryComputation
 
 
     ''' <summary>
-    ''' Asks once for confirmation, then runs the delete once per selection range in the grid.
+    ''' Asks once for confirmation, then runs the delete once and reloads the grid.
     ''' </summary>
     Private Sub DeleteAllTransactionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteAllTransactionToolStripMenuItem.Click
 
@@ -15,7 +15,6 @@ Partial Public Class frmAnnualSalaryComputation
         If MsgBox("Do you want to Delete All Transaction?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             Dim i As Integer
 
-            For i = 0 To sprTransDetails_Sheet1.SelectionCount - 1
                 Dim CMD As New SqlClient.SqlCommand
                 Dim sSql As String = ""
                 ' Each financial year has its own table, named from the year label, so the label
@@ -23,10 +22,10 @@ Partial Public Class frmAnnualSalaryComputation
                 Dim sTable As String = "TDS_AnnualSalaryTDSTransaction_" & lblFY.Text
                 ' Doubling single quotes keeps a return type that contains an apostrophe inside
                 ' the SQL string literal.
-                sSql = "Delete From " & sTable & " Where ReturnType='" & Me.lblReturnType.Text.Replace("'", "''") & "'"
+                sSql = "Delete From " & sTable & " Where ReturnType='" & Me.lblReturnType.Text.Replace("'", "''") & "'" & _
+                    " And AssesseeNo =" & SqlNumber(Me.lblAssesseeNo.Text)
                 RunSql(sSql)
-                sprTransDetails_Sheet1.RemoveRows(sprTransDetails_Sheet1.GetSelection(i).Row, 1)
-            Next
+                LoadAllTransaction()
             MsgBox("Deletion Process Completed Successfully.")
         End If
     End Sub
