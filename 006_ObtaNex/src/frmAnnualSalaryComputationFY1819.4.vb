@@ -319,11 +319,11 @@ L4:
         sprEntry_Sheet1.Cells(3, 5).Text = ""
         sprEntry_Sheet1.Cells(5, 5).Text = ""
         sprEntry_Sheet1.Cells(6, 5).Text = ""
-        sprEntry_Sheet1.Cells(6, 5).Text = "No"
+        sprEntry_Sheet1.Cells(9, 5).Text = "No"
         sprEntry_Sheet1.Cells(10, 5).Text = ""
         ' Pre-fills the branch from the filter unless "All" is selected.
         If cboBranch.Text <> "All" Then
-            sprEntry_Sheet1.Cells(10, 5).Text = cboBranch.Text
+            sprEntry_Sheet1.Cells(11, 5).Text = cboBranch.Text
         End If
 
         sprEntry_Sheet1.Cells(7, 9).Text = ""
