@@ -145,6 +145,7 @@ Partial Public Class frmAnnualSalaryComputationFY1819
                     Case 5
                         If sprEntry_Sheet1.Cells(10, 7).Text = "Y" Then
                             sprEntry_Sheet1.Cells(6, 9).Value = Val(sprEntry_Sheet1.Cells(5, 3).Value) + Val(sprEntry_Sheet1.Cells(5, 9).Value)
+                            sprEntry_Sheet1.Cells(7, 5).Value = Val(sprEntry_Sheet1.Cells(5, 5).Value) + Val(sprEntry_Sheet1.Cells(6, 5).Value) + Val(sprEntry_Sheet1.Cells(5, 9).Value)
                         Else
                             sprEntry_Sheet1.Cells(6, 9).Value = 0
                         End If
@@ -247,9 +248,18 @@ ErrHandler:
         If MsgBox("Do you want to Delete this Transaction?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             Dim intTblRowCount As Integer, lngAssesseeID As Long = 0, lngID As Long = 0
 
-            ' Only the first row of each selection range is read. The ID comes from column 0.
+            ' Every row of each selection range is read, last row first. The ID comes from column 0.
+            Dim lstRows As New System.Collections.Generic.List(Of Integer)
             For intTblRowCount = 0 To sprTransDetails_Sheet1.SelectionCount - 1
-                lngID = Val(sprTransDetails_Sheet1.Cells(sprTransDetails_Sheet1.GetSelection(intTblRowCount).Row, 0).Value)
+                Dim crSel As FarPoint.Win.Spread.Model.CellRange = sprTransDetails_Sheet1.GetSelection(intTblRowCount)
+                For intSelRow As Integer = crSel.Row To crSel.Row + crSel.RowCount - 1
+                    If Not lstRows.Contains(intSelRow) Then lstRows.Add(intSelRow)
+                Next
+            Next
+            lstRows.Sort()
+            lstRows.Reverse()
+            For Each intRow As Integer In lstRows
+                lngID = Val(sprTransDetails_Sheet1.Cells(intRow, 0).Value)
 
                 ' Rows with no numeric ID give 0 and are skipped. Because the ID is a Long, only a
                 ' number can be placed in the SQL text.
@@ -271,7 +281,7 @@ ErrHandler:
                         cmdGetData.ExecuteNonQuery()
                     End If
 
-                    sprTransDetails_Sheet1.RemoveRows(sprTransDetails_Sheet1.GetSelection(intTblRowCount).Row, 1)
+                    sprTransDetails_Sheet1.RemoveRows(intRow, 1)
                 End If
             Next
             ' This message appears even when no row had an ID.
