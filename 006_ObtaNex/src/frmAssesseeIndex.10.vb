@@ -38,6 +38,7 @@ Partial Public Class frmAssesseeIndex
             sqlRDR.Close()
             SQLServerConnection.Close()
             CMD = Nothing
+            SQLServerConnection.Dispose()
             Exit Sub
         End If
 
@@ -142,6 +143,8 @@ Partial Public Class frmAssesseeIndex
         TaxProITServerConnection.Close()
 
 Line0:
+        If SQLServerConnection IsNot Nothing Then SQLServerConnection.Dispose()
+        If TaxProITServerConnection IsNot Nothing Then TaxProITServerConnection.Dispose()
         Exit Sub
 ' Any failure shows the message and logs it, then exits. A failure before Update means no row is
 ' written to TaxProIT.
