@@ -345,7 +345,7 @@ Partial Public Class frmAssesseeIndex
                             .lblOldAssesseeNo.Text = lblOldAssesseeNo.Text
                             .Show()
                         End With
-                        With frmForm24Q
+                        With frmForm24QFY201819New
                             .blnDirectLoad = True
                             .cboQuarter.Text = "Q2"
                             .cboReturnType.Text = "Revised"
