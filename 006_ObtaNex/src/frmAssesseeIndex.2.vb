@@ -57,6 +57,8 @@ Partial Public Class frmAssesseeIndex
                         p.Kill()
                         p.WaitForExit(3000)
                     Catch
+                    Finally
+                        p.Dispose()
                     End Try
                 Next
 
@@ -78,8 +80,11 @@ Partial Public Class frmAssesseeIndex
             Return True
 
         Catch ex As Exception
-            File.AppendAllText(Path.Combine(driverFolder, "UpdateError.txt"),
-                           Now & " " & ex.ToString() & vbCrLf)
+            Try
+                File.AppendAllText(Path.Combine(driverFolder, "UpdateError.txt"),
+                               Now & " " & ex.ToString() & vbCrLf)
+            Catch
+            End Try
             Return False
         End Try
     End Function
