@@ -374,7 +374,7 @@ Partial Public Class frmAssesseeIndex
         txtPRMobileNo.Text = txtMobile1.Text
         txtPRFlat.Text = txtFlat.Text
         txtPRPremises.Text = txtPremises.Text
-        txtPRRoad.Text = txtPRRoad.Text
+        txtPRRoad.Text = txtRoad.Text
         txtPRArea.Text = txtArea.Text
         txtPRCity.Text = txtCity.Text
         ' Only the displayed text is copied, not the selected index. How cboPRState shows a value
