@@ -354,9 +354,12 @@ Partial Public Class frmAssesseeIndex
         ' The colour is reset before focus is moved, so this box is already lavender when
         ' cboGender paints itself white.
         txtEmail2.BackColor = Color.FromArgb(CType(CType(242, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(255, Byte), Integer))
-        ' Leaving the second e-mail box asks for focus to move to cboGender, so the gender list is
-        ' the next stop after this field rather than whatever the tab order says.
-        cboGender.Focus()
+        ' Tabbing forward out of the second e-mail box asks for focus to move to cboGender, so the
+        ' gender list is the next stop after this field rather than whatever the tab order says.
+        ' A mouse click or a key with a modifier keeps the user's chosen target.
+        If Control.MouseButtons = MouseButtons.None AndAlso Control.ModifierKeys = Keys.None Then
+            cboGender.Focus()
+        End If
     End Sub
 
     Private Sub txtFAXNo_Leave(sender As Object, e As EventArgs) Handles txtFAXNo.Leave
