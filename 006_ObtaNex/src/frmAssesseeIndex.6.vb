@@ -852,7 +852,7 @@ Partial Public Class frmAssesseeIndex
         End If
         If chkTAN.Checked = True Then
             If tmpSQLStr.Contains("Where") Then
-                tmpSQLStr = tmpSQLStr & " And TAN <> '' "
+                tmpSQLStr = tmpSQLStr.Insert(tmpSQLStr.IndexOf("Where") + 5, " (") & ") And TAN <> '' "
             Else
                 tmpSQLStr = tmpSQLStr & " Where TAN <> '' "
             End If
