@@ -625,10 +625,10 @@ Err_Handler:
             ' Searches both uninstall hives so both 64-bit and 32-bit installs are found. The
             ' first entry whose DisplayName contains "Google Chrome" supplies the version.
             For Each regPath As String In registryPaths
-                Dim regKey As RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(regPath)
+                Using regKey As RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey(regPath)
                 If regKey IsNot Nothing Then
                     For Each subKeyName As String In regKey.GetSubKeyNames()
-                        Dim subKey As RegistryKey = regKey.OpenSubKey(subKeyName)
+                        Using subKey As RegistryKey = regKey.OpenSubKey(subKeyName)
                         If subKey IsNot Nothing Then
                             ' Convert.ToString turns a missing value into an empty string, so
                             ' entries without a DisplayName are skipped rather than failing.
@@ -640,8 +640,10 @@ Err_Handler:
                                 Exit For
                             End If
                         End If
+                        End Using
                     Next
                 End If
+                End Using
                 If chromeVersion <> "" Then Exit For
             Next
 
@@ -659,9 +661,11 @@ Err_Handler:
                 startInfo.UseShellExecute = False
                 startInfo.CreateNoWindow = True
 
-                Dim driverProcess As Process = Process.Start(startInfo)
-                Dim output As String = driverProcess.StandardOutput.ReadToEnd()
-                driverProcess.WaitForExit()
+                Dim output As String
+                Using driverProcess As Process = Process.Start(startInfo)
+                    output = driverProcess.StandardOutput.ReadToEnd()
+                    driverProcess.WaitForExit()
+                End Using
 
                 If output <> "" Then
                     ' The driver prints its name, a space, then the version, so the second token
@@ -692,15 +696,19 @@ Err_Handler:
             ' becomes part of the download path below.
             Dim latestVersionUrl As String = "https://googlechromelabs.github.io/chrome-for-testing/LATEST_RELEASE_" & chromeMajor
 
-            Dim client As New WebClient()
-            Dim latestChromeDriverVersion As String = client.DownloadString(latestVersionUrl).Trim()
+            Dim latestChromeDriverVersion As String
+            Using client As New WebClient()
+                latestChromeDriverVersion = client.DownloadString(latestVersionUrl).Trim()
+            End Using
 
             Dim chromeDriverDownloadUrl As String = "https://storage.googleapis.com/chrome-for-testing-public/" & latestChromeDriverVersion & "/win64/chromedriver-win64.zip"
             Dim chromeDriverZipPath As String = Application.StartupPath & "\chromedriver.zip"
 
             ' Clears a zip left by an earlier run before downloading over it.
             If IO.File.Exists(chromeDriverZipPath) = True Then IO.File.Delete(chromeDriverZipPath)
-            client.DownloadFile(chromeDriverDownloadUrl, chromeDriverZipPath)
+            Using client As New WebClient()
+                client.DownloadFile(chromeDriverDownloadUrl, chromeDriverZipPath)
+            End Using
 
             ' Running driver processes are ended so their executable can be deleted and replaced.
             ' A process that has already exited or cannot be killed is ignored.
@@ -735,6 +743,7 @@ Err_Handler:
 
             ' The archive holds a chromedriver-win64 folder. Only the executable inside it is
             ' moved next to the application, and then the folder and the zip are removed.
+            If IO.Directory.Exists(Application.StartupPath & "\chromedriver-win64") = True Then IO.Directory.Delete(Application.StartupPath & "\chromedriver-win64", True)
             ZipFile.ExtractToDirectory(chromeDriverZipPath, Application.StartupPath)
 
             Dim extractedFolderPath As String = Application.StartupPath & "\chromedriver-win64"
