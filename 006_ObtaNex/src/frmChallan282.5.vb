@@ -227,7 +227,7 @@ Partial Public Class frmChallan282
         Report.SetCrText(Report.ReportToView, "txtChallanDate", mskChallanDate.Text)
 
         Dim sInrupessWords As String = ""
-        If Val(txtTotal.Text) = "" Then
+        If txtTotal.Text = "" Then
         Else
             sInrupessWords = AmtToWords(Val(txtTotal.Text)) & " only"
         End If
