@@ -324,6 +324,7 @@ L3:
 #Enable Warning BC42105 ' Function doesn't return a value on all code paths
     Public Sub EpaymentByChrome()
         Dim objDFAChrome = New DriverForAutomation("Chrome")
+        Try
 
         objDFAChrome.Navigate("https://onlineservices.tin.egov-nsdl.com/etaxnew/tdsnontds.jsp")
         ' The same script as the embedded browser flow, run after the page is loaded and before
@@ -375,7 +376,9 @@ L3:
         objDFAChrome.PerformsendKeysByName("Add_EMAIL", txtEmail.Text)
         objDFAChrome.PerformsendKeysByName("Add_MOBILE", txtMobile.Text)
 
-        objDFAChrome.DisposeForDriver(strWebbrowser)
+        Finally
+            objDFAChrome.DisposeForDriver(strWebbrowser)
+        End Try
 
     End Sub
 
