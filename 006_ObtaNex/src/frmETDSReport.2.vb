@@ -14,7 +14,7 @@ Partial Public Class frmETDSReport
         Dim strSql As String
         Dim rsTemp As DataTable
         Dim lngCntr As Integer
-        Dim lngCntr1 As Short
+        Dim lngCntr1 As Integer
         Dim strPAN As String
         Dim strDeducteeName As String
         Dim lngPANStartRow As Long
@@ -489,8 +489,7 @@ Partial Public Class frmETDSReport
         strPAN = ""
         strDeducteeName = ""
         lngPANStartRow = 0
-        ' lngCntr1 is a Short. A result with more than 32,768 rows overflows the counter, so the
-        ' run ends in the error handler with the grid only partly filled.
+        ' lngCntr1 is an Integer, so it can index every row of the result.
         For lngCntr1 = 0 To rsTemp.Rows.Count - 1
             ' One spare row is kept beyond lngCntr. The check is repeated before each write
             ' because one pass can add both a subtotal and a detail row.
