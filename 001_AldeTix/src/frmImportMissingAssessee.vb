@@ -64,6 +64,7 @@ Public Class frmImportMissingAssessee
         strConn = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & txtDBPath.Text & "\Assessee.mdb;Jet OLEDB:Database Password=<ASSESSEE_DB_PASSWORD>;"
         cnAssessee.ConnectionString = strConn
         cnAssessee.Open()
+        Try
         Dim tblOldAssesseeNo As New DataTable
         Dim drOldAssesseeNo As DataRow
 
@@ -118,7 +119,9 @@ Public Class frmImportMissingAssessee
         Next
         ' The connection is closed again so the import can reopen it with the same connection
         ' string.
-        cnAssessee.Close()
+        Finally
+            cnAssessee.Close()
+        End Try
 
     End Sub
 
@@ -315,7 +318,7 @@ Public Class frmImportMissingAssessee
                 drAssessee("Call_Flag") = 0
 
                 rtfRemark.Text = ""
-                rtfRemark.Text = IIf(IsDBNull(tblAssesseeOld.Rows(lngCnt)("File_No")), "", tblAssesseeOld.Rows(lngCnt)("File_No"))
+                rtfRemark.Text = IIf(IsDBNull(tblAssesseeOld.Rows(lngCnt)("Remarks")), "", tblAssesseeOld.Rows(lngCnt)("Remarks"))
 
                 drAssessee("Remarks") = rtfRemark.Text
 
