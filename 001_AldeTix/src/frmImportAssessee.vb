@@ -244,9 +244,8 @@ Public Class frmImportAssessee
                         drAssesseeInfo.Item("File_No") = IIf(IsDBNull(dtblAssessee.Rows(X).Item("File_No")), "", dtblAssessee.Rows(X).Item("File_No")).ToString.Trim
                         drAssesseeInfo.Item("Call_Flag") = 0
                         rtfRemark.Text = ""
-                        ' Remarks is filled from File_No by way of the hidden rich text box, and
-                        ' is not trimmed.
-                        rtfRemark.Text = IIf(IsDBNull(dtblAssessee.Rows(X).Item("File_No")), "", dtblAssessee.Rows(X).Item("File_No"))
+                        ' Remarks is filled by way of the hidden rich text box, and is not trimmed.
+                        rtfRemark.Text = IIf(IsDBNull(dtblAssessee.Rows(X).Item("Remarks")), "", dtblAssessee.Rows(X).Item("Remarks"))
                         drAssesseeInfo.Item("Remarks") = rtfRemark.Text
                         drAssesseeInfo.Item("FirstName") = IIf(IsDBNull(dtblAssessee.Rows(X).Item("FirstName")), "", dtblAssessee.Rows(X).Item("FirstName")).ToString.Trim
                         drAssesseeInfo.Item("MiddleName") = IIf(IsDBNull(dtblAssessee.Rows(X).Item("MiddleName")), "", dtblAssessee.Rows(X).Item("MiddleName")).ToString.Trim
