@@ -48,10 +48,11 @@ Partial Public Class frmOnlineUpload
             System.Windows.Forms.Application.DoEvents()
         End While
 NSDLLogin_Retry:
-        ' readyState 4 is READYSTATE_COMPLETE. The count measures loop passes, not time, so 500
-        ' passes can pass quickly.
+        ' readyState 4 is READYSTATE_COMPLETE. Each pass waits 100 ms, so 500 passes give the
+        ' page about 50 seconds.
         While Not ie.readyState = 4
             System.Windows.Forms.Application.DoEvents()
+            System.Threading.Thread.Sleep(100)
             cnt = cnt + 1
             If cnt > 500 Then
                 cnt = 0
