@@ -52,4 +52,25 @@ Public Class SmsTests
         Assert.True(Ui.Messages.Count = 0, String.Join(" | ", Ui.Messages))
         Assert.Equal({"919876500001 Your TDS return is filed.", "919876500002 Your TDS return is filed."}, rows)
     End Sub
+
+    ' The login form's password is kept in the SMS options only when its Remember box is ticked;
+    ' the SMS form still gets the password typed for this session.
+    <Fact>
+    Public Sub APasswordNotRemembered_IsNotKeptInTheSmsOptions()
+        Program.Start()
+        Dim pwd = "pw" & (DateTime.Now.Ticks Mod 100000).ToString("00000")
+        Ui.Messages.Clear()
+        Ui.Run(Sub()
+                   Field(Of ToolStripMenuItem)(DefaultForm("frmAssesseeIndex"), "SendSMSToAllInListToolStripMenuItem").PerformClick()
+                   Dim login = DefaultForm("frmLogin")
+                   Field(Of TextBox)(login, "txtUserID").Text = "TDSUSER"
+                   Field(Of TextBox)(login, "txtPassword").Text = pwd
+                   Field(Of CheckBox)(login, "chkRememberPwd").Checked = False
+                   Field(Of Button)(login, "btnProceed").PerformClick()
+                   DefaultForm("frmSMS").Close()
+               End Sub)
+        Assert.True(Ui.Messages.Count = 0, String.Join(" | ", Ui.Messages))
+        Assert.Equal(pwd, CStr(GlobalValue("strSMSPassword")))
+        Assert.Equal(0L, CLng(Sql("Select Count(*) From TDS_SMSOption Where SMSPassword='" & pwd & "'")))
+    End Sub
 End Class
