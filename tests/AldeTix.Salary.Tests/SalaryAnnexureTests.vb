@@ -112,4 +112,45 @@ Public Class SalaryAnnexureTests
         Assert.Equal("150000", CStr(Sql("Select DeductibleAmount From TDS_AnnualInvestment80CCE Where AssesseeNo=" & no & " And PAN='AAAPE4567E' And SectionID='80C'")))
         Deductor.CloseChildren()
     End Sub
+
+    ' The other income of the annexure is broken up in the investment details (F8): a detail row
+    ' deleted before the save no longer counts, so details that match the income are saved.
+    <Fact>
+    Public Sub OtherIncomeDetails_AreSavedAfterARowIsDeleted()
+        Dim no = Deductor.Selected()
+        Sql("Delete From " & Table & " Where AssesseeNo=" & no)
+        Sql("Delete From TDS_TDSOtherSalDetailsComputation Where AssesseeNo=" & no)
+        Ui.Messages.Clear()
+        Ui.Run(Sub()
+                   Click(Ctl(Of Label)(DefaultForm("frmAssesseeIndex"), "lbl24Q4"))
+                   Ctl(Of Button)(Child("frm138_SalaryTDSComputation"), "btnSalaryAnnexure").PerformClick()
+                   Dim f = Child("frmAnnualSalaryComputationFY1819New")
+                   Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprEntry_Sheet1")
+                   sheet.Cells(0, 1).Value = "EMPLOYEE SIX"
+                   sheet.Cells(1, 1).Value = "G-Other"
+                   sheet.Cells(2, 1).Value = "AAAPE6789E"
+                   sheet.Cells(4, 1).Value = "01/04/2026"
+                   sheet.Cells(5, 1).Value = "31/03/2027"
+                   sheet.Cells(6, 1).Value = 1000000
+                   sheet.Cells(8, 3).Value = 20000
+                   Ctl(Of Button)(f, "btnF5").PerformClick()
+                   Ctl(Of Button)(f, "btnF8").PerformClick()
+                   Dim inv = DefaultForm("frmInvestmentDetails")
+                   Dim summary = Field(Of FarPoint.Win.Spread.FpSpread)(inv, "sprDetailsSummary")
+                   Dim rect = CType(summary.GetType().GetMethod("CellRect", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(summary, New Object() {0, 6}), Drawing.Rectangle)
+                   GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(summary, New Object() {New MouseEventArgs(MouseButtons.Left, 1, rect.X + 3, rect.Y + 3, 0)})
+                   Dim details = Field(Of FarPoint.Win.Spread.SheetView)(inv, "sprOtherBifurcation_Sheet1")
+                   details.Cells(0, 1).Value = "Interest"
+                   details.Cells(0, 2).Value = 20000
+                   details.Cells(1, 1).Value = "Dividend"
+                   details.Cells(1, 2).Value = 5000
+                   details.SetActiveCell(1, 1)
+                   Field(Of ToolStripMenuItem)(inv, "DeleteRowToolStripMenuItem").PerformClick()
+                   Ctl(Of Button)(inv, "btnOk10Other").PerformClick()
+                   inv.Close()
+               End Sub)
+        Assert.Equal({"Do you want to delete the selected row?"}, Ui.Messages)
+        Assert.Equal("20000", CStr(Sql("Select Sum(Amount) From TDS_TDSOtherSalDetailsComputation Where AssesseeNo=" & no & " And PAN='AAAPE6789E' And Section='Other'")))
+        Deductor.CloseChildren()
+    End Sub
 End Class
