@@ -218,6 +218,7 @@ Partial Public Class frmTANDataCorrectionForm
         AddUpdateMargin("TANCorrection", Val(txtLeft.Text), Val(txtTop.Text))
         ' A new ReportDocument is made for every print. Ticks are only ever set, never cleared, so
         ' reusing the old report would keep ticks from boxes unchecked since.
+        If Not ReportToView Is Nothing Then ReportToView.Close()
         ReportToView = Nothing
         ReportToView = New ReportDocument
         ReportToView.Load(Application.StartupPath & "\Reports\TANCorrection.rpt", OpenReportMethod.OpenReportByDefault)
