@@ -78,4 +78,43 @@ Public Class LoginTests
             Sql("Delete From TDS_UserManagement Where UserName='" & user & "'")
         End Try
     End Sub
+
+    ' The Admin saves the permissions of the Admin level; when User Management is opened again,
+    ' Admin is offered once, in the level list and in the users' level drop-down.
+    <Fact>
+    Public Sub AdminLevelPermissionsSaved_AdminIsListedOnceAmongTheLevels()
+        Program.Start()
+        Dim usersForm = Function() Application.OpenForms.Cast(Of Form)().Last(Function(f) f.Name = "frmUserManagement")
+        Dim item = Function() Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "UserManagementToolStripMenuItem")
+        ' User Management makes its level table when it opens.
+        Ui.Run(Sub()
+                   item().Visible = True
+                   item().PerformClick()
+                   usersForm().Close()
+               End Sub)
+        Dim adminSaved = CLng(Sql("Select Count(*) From TDS_UserLevel Where LevelName='Admin'")) > 0
+        Try
+            ' The Admin level is the one shown first: its permissions are saved as they stand.
+            Ui.Run(Sub()
+                       item().PerformClick()
+                       Field(Of Button)(usersForm(), "btnSaveLevel").PerformClick()
+                       usersForm().Close()
+                       item().PerformClick()
+                   End Sub)
+            Dim users = Ui.Run(Function() usersForm())
+            Dim levels = Ui.Run(Function() Field(Of ComboBox)(users, "cboLevel").Items.Cast(Of Object)().Select(Function(o) CStr(o)).ToArray())
+            Dim sheet As Object = Field(Of Object)(users, "sprUser_Sheet1")
+            Dim dropDown = Ui.Run(Function() CType(sheet.Columns(3).CellType.Items, String()))
+            Assert.Single(levels.Where(Function(l) l = "Admin"))
+            Assert.Single(dropDown.Where(Function(l) l = "Admin"))
+        Finally
+            If Not adminSaved Then Sql("Delete From TDS_UserLevel Where LevelName='Admin'")
+            Ui.Run(Sub()
+                       For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Name = "frmUserManagement").ToList()
+                           f.Close()
+                       Next
+                       item().Visible = False
+                   End Sub)
+        End Try
+    End Sub
 End Class
