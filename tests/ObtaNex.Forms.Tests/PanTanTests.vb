@@ -206,6 +206,22 @@ Public Class PanTanTests
         Assert.Equal(1L, CLng(Sql("Select count(*) from TDS_Form49AA where CardName='" & b & "'")))
         CloseForm("frmForm49AA")
     End Sub
+
+    ' A TAN correction that changes the address (section 3 ticked), then New: the next correction
+    ' starts with no section ticked.
+    <Fact>
+    Public Sub TANCorrection_New_StartsWithNoSectionTicked()
+        TheAssessee()
+        Dim f = OpenByMenu("TANCorrectionToolStripMenuItem_Click", "frmTANDataCorrectionForm")
+        Ui.Run(Sub()
+                   Press(f, "btnNew")
+                   SetText(f, "txtTAN", "PNEZ12345Q")
+                   Field(Of CheckBox)(f, "chk3").Checked = True
+                   Press(f, "btnNew")
+               End Sub)
+        Assert.False(Ui.Run(Function() Field(Of CheckBox)(f, "chk3").Checked), "3. Address still ticked after New")
+        CloseForm("frmTANDataCorrectionForm")
+    End Sub
 End Class
 
 ' The PAN applications keep a name for the card: without one nothing is saved.
