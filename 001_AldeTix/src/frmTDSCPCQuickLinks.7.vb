@@ -470,9 +470,9 @@ Err_Handler:
         objChrome.PerformRadioClickById("tpay")
         objChrome.PerformsendKeysById("userId", txtTaxpayerID.Text)
         objChrome.PerformsendKeysById("psw", txtTaxPayerPassword.Text)
-        ' The tanpan field is filled from frmAssesseeIndex here too, not from the taxpayer fields
-        ' on this form.
-        objChrome.PerformsendKeysById("tanpan", frmAssesseeIndex.txtTAN.Text)
+        ' The tanpan field takes the PAN from frmAssesseeIndex, as the built-in taxpayer login
+        ' does, not from the taxpayer fields on this form.
+        objChrome.PerformsendKeysById("tanpan", frmAssesseeIndex.txtPAN.Text)
         objChrome.DisposeForDriver(strWebbrowser)
     End Sub
 
