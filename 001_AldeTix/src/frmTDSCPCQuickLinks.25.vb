@@ -28,12 +28,14 @@ Partial Public Class frmTDSCPCQuickLinks
         If String.IsNullOrEmpty(txtTAN.Text) Then
             Me.Cursor = Cursors.Default
             MsgBox("Provide TAN of Deductor for Login on TRACES Portal.")
+            driverForAutomation.DisposeForDriver(strWebbrowser)
             Exit Sub
         End If
 
         If String.IsNullOrEmpty(strPass) Then
             Me.Cursor = Cursors.Default
             MsgBox("Provide Login Password of Deductor for Login on TRACES Portal.")
+            driverForAutomation.DisposeForDriver(strWebbrowser)
             Exit Sub
         End If
 
