@@ -49,6 +49,7 @@ Partial Public Class frmTDSReportFor3CD
         adp.Fill(dtCurrent)
 
         '1). 24Q Challan  
+        str24Q1ReturnType = ""
         If sprStatus_Sheet1.Cells(1, 2).Value = True Then
             str24Q1ReturnType = "Revised"
         ElseIf sprStatus_Sheet1.Cells(0, 2).Value = True Then
@@ -759,7 +760,7 @@ Partial Public Class frmTDSReportFor3CD
             cmdChallan.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
             cmdChallan.Parameters.AddWithValue("@FY", lblFY.Text)
             dtrChallan = cmdChallan.ExecuteReader
-            If dtrChallan.Read = True Then
+            Do While dtrChallan.Read
                 If Val(dtrChallan("InterestPaid").ToString) > 0 Then
                     dr = dtCurrent.NewRow
                     dr("AssesseeNo") = Val(lblAssesseeNo.Text)
@@ -776,7 +777,7 @@ Partial Public Class frmTDSReportFor3CD
                     dr("BSRCode") = String.Empty
                     dtCurrent.Rows.Add(dr)
                 End If
-            End If
+            Loop
             dtrChallan.Close()
             cmdChallan = Nothing
         End If
