@@ -42,15 +42,16 @@ Partial Public Class frmTDSReportFor3CD
         End If
         'Generate Computation from Computaion
         If CheckTableExist("TDS_ComputationChallan") = True Then
-            ' FY is not part of this filter. The year is limited in code instead, by comparing the
-            ' deposit date with 1 April of the FY's first year. Distinct collapses rows that
+            ' The challans are filtered by their FY column, and the deposit date is also compared
+            ' with 1 April of the FY's first year. Distinct collapses rows that
             ' repeat the same interest, challan, BSR code and date. Only rows with ReturnType
             ' 'Original' are read.
             strSql = "Select Distinct Interest,ChallanNo,BSRCode,DateOfDeposit From [TDS_ComputationChallan] Where AssesseeNo = @AssesseeNo And ReturnType='Original' And Isnull(UpdationMode,'') Not IN ('Delete') " &
-                      " And Interest > 0 And ChallanNo <> '' And DateOfDeposit <> '' "
+                      " And Interest > 0 And ChallanNo <> '' And DateOfDeposit <> '' And FY = @FY "
             Call CheckDatabaseConnection()
             cmdSCASearch = New SqlCommand(strSql, cnTPTDS)
             cmdSCASearch.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
+            cmdSCASearch.Parameters.AddWithValue("@FY", lblFY.Text)
             drSCASearch = cmdSCASearch.ExecuteReader
 
             Do While drSCASearch.Read
@@ -89,9 +90,8 @@ Partial Public Class frmTDSReportFor3CD
             cmdSCASearch.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
             cmdSCASearch.Parameters.AddWithValue("@FY", lblFY.Text)
             drSCASearch = cmdSCASearch.ExecuteReader
-            ' Only the first matching Form 26QB row is read. It gets no challan serial number or
-            ' BSR code.
-            If drSCASearch.Read Then
+            ' Each matching Form 26QB row is read. It gets no challan serial number or BSR code.
+            Do While drSCASearch.Read
                 If Val(drSCASearch("InterestPaid").ToString) > 0 Then
                     dr = dtSearch.NewRow
                     dr.Item("AssesseeNo") = Val(lblAssesseeNo.Text)
@@ -104,7 +104,7 @@ Partial Public Class frmTDSReportFor3CD
                     dr.Item("BSRCode") = String.Empty
                     dtSearch.Rows.Add(dr)
                 End If
-            End If
+            Loop
             drSCASearch.Close()
             cmdSCASearch = Nothing
         End If
