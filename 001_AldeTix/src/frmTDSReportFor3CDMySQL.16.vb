@@ -24,24 +24,17 @@ Partial Public Class frmTDSReportFor3CDMySQL
         Dim dblInterestPaid As Double
 
         CheckDatabaseConnection()
-        ' Existing rows for this assessee and FY are removed first, so regenerating replaces the
-        ' summary instead of adding to it.
-        strSql = "Delete From TDS_TDSInterestPaidSummary_3CD Where AssesseeNo = @AssesseeNo And FY = @FY"
-        CheckDatabaseConnection()
-        mysqlCmd = New MySql.Data.MySqlClient.MySqlCommand(strSql, cnTPTDSMySql)
-        mysqlCmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
-        mysqlCmd.Parameters.AddWithValue("@FY", lblFY.Text)
-        mysqlCmd.ExecuteNonQuery()
-        mysqlCmd = Nothing
 
-        ' The delete above leaves this select with no rows, but it loads the table's schema into
-        ' dtChallanSummary. This adapter's select is also what MySqlCommandBuilder uses to build
-        ' the INSERT, so it must stay on TDS_TDSInterestPaidSummary_3CD.
+        ' The old rows are still saved at this point, so they are cleared from the table after the
+        ' fill, which loads the table's schema into dtChallanSummary. This adapter's select is
+        ' also what MySqlCommandBuilder uses to build the INSERT, so it must stay on
+        ' TDS_TDSInterestPaidSummary_3CD.
         strSql = "Select * From TDS_TDSInterestPaidSummary_3CD Where AssesseeNo = @AssesseeNo And FY = @FY"
         MySqlAdapter = New MySql.Data.MySqlClient.MySqlDataAdapter(strSql, cnTPTDSMySql)
         MySqlAdapter.SelectCommand.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
         MySqlAdapter.SelectCommand.Parameters.AddWithValue("@FY", lblFY.Text)
         MySqlAdapter.Fill(dtChallanSummary)
+        dtChallanSummary.Clear()
 
         ' Revised takes precedence when both status cells are true. When neither is true, the
         ' field keeps whatever value it held before.
@@ -122,6 +115,17 @@ Partial Public Class frmTDSReportFor3CDMySQL
             mySqlReader.Close()
             mysqlCmd = Nothing
         End If
+
+        ' Existing rows for this assessee and FY are removed only after every new row has been
+        ' gathered, so regenerating replaces the summary and an error in an earlier step leaves
+        ' the saved summary as it was.
+        strSql = "Delete From TDS_TDSInterestPaidSummary_3CD Where AssesseeNo = @AssesseeNo And FY = @FY"
+        CheckDatabaseConnection()
+        mysqlCmd = New MySql.Data.MySqlClient.MySqlCommand(strSql, cnTPTDSMySql)
+        mysqlCmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
+        mysqlCmd.Parameters.AddWithValue("@FY", lblFY.Text)
+        mysqlCmd.ExecuteNonQuery()
+        mysqlCmd = Nothing
 
         Dim cb As New MySql.Data.MySqlClient.MySqlCommandBuilder(MySqlAdapter)
         cb.DataAdapter.Update(dtChallanSummary)
