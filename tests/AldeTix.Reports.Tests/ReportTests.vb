@@ -137,6 +137,50 @@ Public Class ReportTests
         End Try
     End Sub
 
+    ''' <summary>Either source, the return form (0) or the computation (1), adds the 26QB interest.</summary>
+    <Theory>
+    <InlineData(0)>
+    <InlineData(1)>
+    Public Sub TDSReportFor3CDInterestPaidListsEach26QBStatementWithInterest(source As Integer)
+        Dim no = Deductor.Selected()
+        Sql("Delete From `Form 26QB` Where AssesseeNo=" & no)
+        Ui.Messages.Clear()
+        Try
+            ' Two statements of one month saved through Form 141, one per seller, each with
+            ' interest paid.
+            Ui.Run(Sub()
+                       Dim main = DefaultForm("MDIParent1")
+                       main.GetType().GetMethod("ChallancumReturn26QBToolStripMenuItem_Click").Invoke(main, New Object() {main, EventArgs.Empty})
+                       Dim f = DefaultForm("frmForm141")
+                       Ctl(Of ComboBox)(f, "cboMonth").SelectedIndex = 0
+                       Ctl(Of MaskedTextBox)(f, "txtTransfereePAN").Text = "AAAPB1111B"
+                       For Each statement In {({"AAAPS2222S", "100"}), ({"AAAPS3333S", "250"})}
+                           Ctl(Of MaskedTextBox)(f, "txtTransferorPAN").Text = statement(0)
+                           Ctl(Of TextBox)(f, "txtTotalAmtPaid").Text = "5000000"
+                           Ctl(Of TextBox)(f, "txtTDS").Text = "50000"
+                           Ctl(Of TextBox)(f, "txtInterest").Text = statement(1)
+                           Ctl(Of TextBox)(f, "txtAckNo").Text = "AB1234567"
+                           Click(Ctl(Of Button)(f, "btnSave"))
+                       Next
+                       f.Close()
+                   End Sub)
+            Menu("TDSReportFor3CDToolStripMenuItem7")
+            Dim paid = Ui.Run(Function()
+                                  Dim f = DefaultForm("frmTDSReportFor3CDMySQL")
+                                  Ctl(Of ComboBox)(f, "cboReportType").SelectedIndex = 2
+                                  Ctl(Of ComboBox)(f, "cboGenerateFrom").SelectedIndex = source
+                                  Assert.True(Ctl(Of CheckBox)(f, "chkInclude26QB").Checked)
+                                  Ctl(Of Button)(f, "btnGenerateTDSSummaryReport").PerformClick()
+                                  Dim sheet = Field(Of SheetView)(f, "sprInterestPaidReport_Sheet1")
+                                  Return Enumerable.Range(0, sheet.RowCount).Select(Function(r) CStr(Val(sheet.Cells(r, 2).Value))).ToList()
+                              End Function)
+            ' Each statement's interest is its own row of interest paid.
+            Assert.True(paid.Contains("100") And paid.Contains("250"), String.Join(" | ", Ui.Messages) & " | " & String.Join(",", paid))
+        Finally
+            Deductor.CloseChildren()
+        End Try
+    End Sub
+
     ''' <summary>Either source, the return form (0) or the computation (1), reads Form 140's year table.</summary>
     <Theory>
     <InlineData(0)>
