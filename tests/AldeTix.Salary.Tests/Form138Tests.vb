@@ -128,4 +128,34 @@ Public Class Form138Tests
         Assert.Equal({"All", "NotPrepared", "1"}, items)
         Deductor.CloseChildren()
     End Sub
+
+    ' The 3CD report built from the returns lists the salary section while quarter 1 is ticked in
+    ' its status grid, and no longer once the quarter is unticked and the report made again.
+    <Fact>
+    Public Sub TDSReportFor3CD_LeavesOutTheQuarterUntickedInItsStatusGrid()
+        EnterRow("AAAPE1234E", "30/04/2026")
+        Deductor.CloseChildren()
+        Dim sections = Ui.Run(Function()
+                                  Dim list = DefaultForm("frmAssesseeIndex")
+                                  Click(Ctl(Of ListView)(list, "lstList"))
+                                  Ctl(Of ComboBox)(list, "cboFY").Text = "2026-2027"
+                                  Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "TDSReportFor3CDToolStripMenuItem7").PerformClick()
+                                  Dim f = DefaultForm("frmTDSReportFor3CDMySQL")
+                                  Dim status = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprStatus_Sheet1")
+                                  Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprTDSReport_Sheet1")
+                                  Dim generate = Function()
+                                                     Ctl(Of ComboBox)(f, "cboReportType").SelectedIndex = 0
+                                                     Ctl(Of ComboBox)(f, "cboGenerateFrom").SelectedIndex = 0
+                                                     Ctl(Of Button)(f, "btnGenerateTDSSummaryReport").PerformClick()
+                                                     Return String.Join(",", Enumerable.Range(0, sheet.RowCount).Select(Function(r) sheet.Cells(r, 1).Text))
+                                                 End Function
+                                  Dim ticked = generate()
+                                  status.Cells(0, 2).Value = False
+                                  status.Cells(1, 2).Value = False
+                                  Return {ticked, generate()}
+                              End Function)
+        Assert.True(sections(0).Split(","c).Contains("192"), String.Join(" | ", Ui.Messages) & " | " & sections(0))
+        Assert.DoesNotContain("192", sections(1).Split(","c))
+        Deductor.CloseChildren()
+    End Sub
 End Class
