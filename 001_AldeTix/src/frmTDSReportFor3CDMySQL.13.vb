@@ -153,8 +153,14 @@ PROC_EXIT:
         cmd = Nothing
         Exit Sub
 PROC_ERR:
-        MsgBox("Error at frmTDSReportFor3CD : GetNonResidentComputationTotalAmtDetail " & vbCrLf & Err.Description, vbOKOnly + vbInformation)
-        Resume PROC_EXIT
+        ' The error is shown to the user and then raised again, so the caller can tell that the
+        ' totals are incomplete.
+        Dim errNumber As Integer = Err.Number
+        Dim errDescription As String = Err.Description
+        MsgBox("Error at frmTDSReportFor3CD : GetNonResidentComputationTotalAmtDetail " & vbCrLf & errDescription, vbOKOnly + vbInformation)
+        If rsTmp IsNot Nothing Then rsTmp.Close()
+        cmd = Nothing
+        Err.Raise(errNumber, "frmTDSReportFor3CD.GetNonResidentComputationTotalAmtDetail", errDescription)
     End Sub
 
 End Class
