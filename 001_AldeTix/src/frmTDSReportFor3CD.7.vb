@@ -12,6 +12,7 @@ Partial Public Class frmTDSReportFor3CD
     ''' </summary>
     Private Sub GetForm26QTotalAmtDetail(ByVal strSection As String, ByVal strNatureOfPayment As String)
         Dim drTDS As SqlDataReader = Nothing
+        Dim exError As Exception = Nothing
         ' The handler is set after drTDS is set to Nothing, so the cleanup at L0 can test it even
         ' if the first query fails.
         On Error GoTo L1
@@ -83,9 +84,9 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Total Amt On Which Tax Deducted At Specified Rate Out Of 5
-                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From " & strTable26Q1 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
-                ' The query above excludes 'A' in place of 'B'. So 'A' rows go only to columns 7
-                ' and 8, while 'B' rows with tax deducted are counted here but not in column 4.
+                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From " & strTable26Q1 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                ' The query above leaves out 'A' rows as well as 'B' rows. So 'A' rows go only to
+                ' columns 7 and 8, and 'B' rows are in neither column 4 nor this column.
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -100,7 +101,7 @@ Partial Public Class frmTDSReportFor3CD
 
 
                 'Amount Of Tax Deducted Out Of 6
-                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOutOf6 From " & strTable26Q1 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOutOf6 From " & strTable26Q1 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 ' The query above uses exactly the filter of column 5 but sums TotalTaxDeducted
                 ' instead of AmountOfPayment. Keep the two filters identical, or the tax will not
                 ' match the amount it was deducted on.
@@ -200,7 +201,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Total Amt On Which Tax Deducted At Specified Rate Out Of 5
-                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From " & strTable26Q2 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From " & strTable26Q2 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -215,7 +216,7 @@ Partial Public Class frmTDSReportFor3CD
 
 
                 'Amount Of Tax Deducted Out Of 6
-                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOutOf6 From " & strTable26Q2 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOutOf6 From " & strTable26Q2 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -301,7 +302,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Total Amt On Which Tax Deducted At Specified Rate Out Of 5
-                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From " & strTable26Q3 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From " & strTable26Q3 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -316,7 +317,7 @@ Partial Public Class frmTDSReportFor3CD
 
 
                 'Amount Of Tax Deducted Out Of 6
-                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOutOf6 From " & strTable26Q3 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOutOf6 From " & strTable26Q3 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -402,7 +403,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Total Amt On Which Tax Deducted At Specified Rate Out Of 5
-                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From " & strTable26Q4 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From " & strTable26Q4 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -417,7 +418,7 @@ Partial Public Class frmTDSReportFor3CD
 
 
                 'Amount Of Tax Deducted Out Of 6
-                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOutOf6 From " & strTable26Q4 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOutOf6 From " & strTable26Q4 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -482,12 +483,17 @@ L0:
             drTDS.Close()
         End If
         cmdTDS = Nothing
+        If exError IsNot Nothing Then
+            On Error GoTo 0
+            Throw exError
+        End If
         Exit Sub
-' Any failure is shown in a message box and is not raised to the caller. The totals keep whatever
-' quarters and columns were added before the error, so the report can show partial sums with no
-' other sign. Resume L0 clears the error and runs the cleanup.
+' Any failure is shown in a message box, kept, and raised again to the caller once the cleanup at
+' L0 has run, so the caller does not take the totals as complete. The totals keep whatever
+' quarters and columns were added before the error.
 L1:
         MsgBox("Error at frmTDSReportFor3CD : GetForm26QTotalAmtDetail " & vbCrLf & Err.Description, MsgBoxStyle.Information)
+        exError = Err.GetException()
         Resume L0
     End Sub
 End Class
