@@ -99,15 +99,14 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 End If
                 myReader.Close()
                 cmd = Nothing
-                ' Column 5 uses the column 4 filter with two differences: A is excluded as well,
-                ' and B is not. Example: two rows with tax deducted, one of 1000 with an empty
-                ' reason and one of 500 with reason A. They give column 4 = 1500, column 5 = 1000
+                ' Column 5 uses the column 4 filter, with A excluded as well. Example: two rows
+                ' with tax deducted, one of 1000 with an empty reason and one of 500 with reason A. They give column 4 = 1500, column 5 = 1000
                 ' and column 7 = 500.
                 str = "Select IfNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From " & strTable26Q1 _
                     & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" _
                     & " And IfNull(UpdationMode,'') Not IN ('Delete') " _
                     & " And SectionCode Like @SectionCode" _
-                    & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And IfNull(TotalTaxDeducted,0) > 0"
+                    & " And Left(ReasonForNonDed,1) Not IN ('A','B','T','Y','S','Z','R') And IfNull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -126,7 +125,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                     & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" _
                     & " And IfNull(UpdationMode,'') Not IN ('Delete') " _
                     & " And SectionCode Like @SectionCode" _
-                    & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And IfNull(TotalTaxDeducted,0) > 0"
+                    & " And Left(ReasonForNonDed,1) Not IN ('A','B','T','Y','S','Z','R') And IfNull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -233,7 +232,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                     & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" _
                     & " And IfNull(UpdationMode,'') Not IN ('Delete') " _
                     & " And SectionCode Like @SectionCode" _
-                    & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And IfNull(TotalTaxDeducted,0) > 0"
+                    & " And Left(ReasonForNonDed,1) Not IN ('A','B','T','Y','S','Z','R') And IfNull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -249,7 +248,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                     & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" _
                     & " And IfNull(UpdationMode,'') Not IN ('Delete') " _
                     & " And SectionCode Like @SectionCode" _
-                    & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And IfNull(TotalTaxDeducted,0) > 0"
+                    & " And Left(ReasonForNonDed,1) Not IN ('A','B','T','Y','S','Z','R') And IfNull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -348,7 +347,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                     & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" _
                     & " And IfNull(UpdationMode,'') Not IN ('Delete') " _
                     & " And SectionCode Like @SectionCode" _
-                    & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And IfNull(TotalTaxDeducted,0) > 0"
+                    & " And Left(ReasonForNonDed,1) Not IN ('A','B','T','Y','S','Z','R') And IfNull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -364,7 +363,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                     & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" _
                     & " And IfNull(UpdationMode,'') Not IN ('Delete') " _
                     & " And SectionCode Like @SectionCode" _
-                    & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And IfNull(TotalTaxDeducted,0) > 0"
+                    & " And Left(ReasonForNonDed,1) Not IN ('A','B','T','Y','S','Z','R') And IfNull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -463,7 +462,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                     & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" _
                     & " And IfNull(UpdationMode,'') Not IN ('Delete') " _
                     & " And SectionCode Like @SectionCode" _
-                    & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And IfNull(TotalTaxDeducted,0) > 0"
+                    & " And Left(ReasonForNonDed,1) Not IN ('A','B','T','Y','S','Z','R') And IfNull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -479,7 +478,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                     & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" _
                     & " And IfNull(UpdationMode,'') Not IN ('Delete') " _
                     & " And SectionCode Like @SectionCode" _
-                    & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And IfNull(TotalTaxDeducted,0) > 0"
+                    & " And Left(ReasonForNonDed,1) Not IN ('A','B','T','Y','S','Z','R') And IfNull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
