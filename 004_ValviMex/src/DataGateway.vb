@@ -137,6 +137,7 @@ L0:
         Return dtData
 L1:
         MsgBox("Error : DataGateway - GetDataFromReaderMaster :- " & vbNewLine & Err.Description)
+        If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
         Resume L0
     End Function
 
@@ -230,6 +231,7 @@ L0:
         Return dt
 L1:
         MsgBox("Error : DataGateway - GetDataFromReaderTDS :- " & vbNewLine & Err.Description)
+        If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
         Resume L0
     End Function
 
