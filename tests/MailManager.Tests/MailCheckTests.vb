@@ -71,6 +71,32 @@ Public Class MailCheckTests
     End Sub
 
     <Fact>
+    Public Sub HtmlOnlyTracesMailIsStillLookedUpForRegistering()
+        Dim assessees As New DataTable
+        For Each c In {"AssesseeNo", "Assessee_Name", "TAN", "File_No"}
+            assessees.Columns.Add(c)
+        Next
+        assessees.Rows.Add("7", "Sharma Traders", "ABCD12345E", "F-101")
+        SetGlobal("dtAssessee", assessees)
+
+        Dim mime As New MimeMessage
+        mime.From.Add(New MailboxAddress("TRACES", "intimations@tdscpc.gov.in"))
+        mime.Subject = "Regular statement processed"
+        mime.Date = New DateTimeOffset(2025, 11, 20, 10, 0, 0, TimeSpan.Zero)
+        Dim body As New BodyBuilder With {.HtmlBody = "<p>Dear Deductor, the statement for Q2 of FY 2024-25 for Form: 26Q has been processed.</p>"}
+        body.Attachments.Add("ABCDXXXX5E_Q2_2024-25.pdf", System.Text.Encoding.ASCII.GetBytes("%PDF-1.4 intimation"))
+        mime.Body = body.ToMessageBody()
+
+        Using server As New FakeSqlServer
+            server.Table("TDS_TDSMailRegister", {"AssesseeNo", "ReceiptDate", "Assessee_Name", "TAN", "MailType", "MailSubject", "MailBody", "FY", "Quarter", "FormType", "Attachment", "FileName", "HashCode", "FileNo"})
+            SetGlobal("cnTPTDS", New SqlClient.SqlConnection(server.ConnectionString))
+            CallForm("CheckIntimationAndAcknowledgementPop3SSL", New OpenPop.Mime.Message(mime), "intimations@tdscpc.gov.in")
+
+            Assert.Contains(server.Requests, Function(r) r.Contains("Where TAN =@TAN") AndAlso r.Contains("ABCD12345E") AndAlso r.Contains("26Q"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ImapCheckAgainstARefusingServerSaysLoginFailed()
         Dim probe As New TcpListener(IPAddress.Loopback, 0)
         probe.Start()
