@@ -50,6 +50,19 @@ Public Class BackupManagerTests
     End Sub
 
     <Fact>
+    Public Sub BackUpWhenTheServerCannotBeReachedSaysWhy()
+        ' The saved connection string names a port where nothing listens.
+        Ui.Run(Sub()
+                   Dim f = Open()
+                   CType(Find(f, "btnBackUp"), Button).PerformClick()
+                   Assert.Equal(Cursors.Default, f.Cursor)
+                   f.Dispose()
+               End Sub)
+        Assert.Single(Ui.Messages)
+        Assert.DoesNotContain("successfully", Ui.Messages(0))
+    End Sub
+
+    <Fact>
     Public Sub ScheduleRegistersTheDailyBackupTaskAndKeepsItsTime()
         Ui.Run(Sub()
                    Dim f = Open()
