@@ -472,13 +472,13 @@ L0:
             If msg.Attachments.Count > 0 Then
                 'Check Whether Attach File is PDF or Zip
                 If dynObj.ToString.IndexOf("Q1 of FY") <> -1 Then
-                    strTranQuarter = dynObj.ToString.Substring(dynObj.ToString.IndexOf("Q1 of FY"), 30)
+                    strTranQuarter = Mid(dynObj.ToString, dynObj.ToString.IndexOf("Q1 of FY") + 1, 30)
                 ElseIf dynObj.ToString.IndexOf("Q2 of FY") <> -1 Then
-                    strTranQuarter = dynObj.ToString.Substring(dynObj.ToString.IndexOf("Q2 of FY"), 30)
+                    strTranQuarter = Mid(dynObj.ToString, dynObj.ToString.IndexOf("Q2 of FY") + 1, 30)
                 ElseIf dynObj.ToString.IndexOf("Q3 of FY") <> -1 Then
-                    strTranQuarter = dynObj.ToString.Substring(dynObj.ToString.IndexOf("Q3 of FY"), 30)
+                    strTranQuarter = Mid(dynObj.ToString, dynObj.ToString.IndexOf("Q3 of FY") + 1, 30)
                 ElseIf dynObj.ToString.IndexOf("Q4 of FY") <> -1 Then
-                    strTranQuarter = dynObj.ToString.Substring(dynObj.ToString.IndexOf("Q4 of FY"), 30)
+                    strTranQuarter = Mid(dynObj.ToString, dynObj.ToString.IndexOf("Q4 of FY") + 1, 30)
                 Else
                     strTranQuarter = ""
                 End If
@@ -523,7 +523,7 @@ L0:
                 End If
             ElseIf strMailType = "Registration" Then
                 strFileType = "No Attachment"
-                strTAN = dynObj.ToString.Substring(dynObj.ToString.IndexOf("TAN -") + 6, 10)
+                strTAN = If(dynObj.ToString.IndexOf("TAN -") <> -1, dynObj.ToString.Substring(dynObj.ToString.IndexOf("TAN -") + 6, 10), "")
                 strfilename = ""
             Else
                 strFileType = "No Attachment"
@@ -1224,13 +1224,13 @@ L01:
             If msg.FindAllAttachments.Count > 0 Then
                 'Check Whether Attach File is PDF or Zip
                 If dynObj.ToString.IndexOf("Q1 of FY") <> -1 Then
-                    strTranQuarter = dynObj.ToString.Substring(dynObj.ToString.IndexOf("Q1 of FY"), 30)
+                    strTranQuarter = Mid(dynObj.ToString, dynObj.ToString.IndexOf("Q1 of FY") + 1, 30)
                 ElseIf dynObj.ToString.IndexOf("Q2 of FY") <> -1 Then
-                    strTranQuarter = dynObj.ToString.Substring(dynObj.ToString.IndexOf("Q2 of FY"), 30)
+                    strTranQuarter = Mid(dynObj.ToString, dynObj.ToString.IndexOf("Q2 of FY") + 1, 30)
                 ElseIf dynObj.ToString.IndexOf("Q3 of FY") <> -1 Then
-                    strTranQuarter = dynObj.ToString.Substring(dynObj.ToString.IndexOf("Q3 of FY"), 30)
+                    strTranQuarter = Mid(dynObj.ToString, dynObj.ToString.IndexOf("Q3 of FY") + 1, 30)
                 ElseIf dynObj.ToString.IndexOf("Q4 of FY") <> -1 Then
-                    strTranQuarter = dynObj.ToString.Substring(dynObj.ToString.IndexOf("Q4 of FY"), 30)
+                    strTranQuarter = Mid(dynObj.ToString, dynObj.ToString.IndexOf("Q4 of FY") + 1, 30)
                 Else
                     strTranQuarter = ""
                 End If
@@ -1275,7 +1275,7 @@ L01:
                 End If
             ElseIf strMailType = "Registration" Then
                 strFileType = "No Attachment"
-                strTAN = dynObj.ToString.Substring(dynObj.ToString.IndexOf("TAN -") + 6, 10)
+                strTAN = If(dynObj.ToString.IndexOf("TAN -") <> -1, dynObj.ToString.Substring(dynObj.ToString.IndexOf("TAN -") + 6, 10), "")
                 strfilename = ""
             Else
                 strFileType = "No Attachment"
@@ -1498,13 +1498,13 @@ L0:
             If msg.Attachments.Count > 0 Then
                 'Check Whether Attach File is PDF or Zip
                 If dynObj.ToString.IndexOf("Q1 of FY") <> -1 Then
-                    strTranQuarter = dynObj.ToString.Substring(dynObj.ToString.IndexOf("Q1 of FY"), 30)
+                    strTranQuarter = Mid(dynObj.ToString, dynObj.ToString.IndexOf("Q1 of FY") + 1, 30)
                 ElseIf dynObj.ToString.IndexOf("Q2 of FY") <> -1 Then
-                    strTranQuarter = dynObj.ToString.Substring(dynObj.ToString.IndexOf("Q2 of FY"), 30)
+                    strTranQuarter = Mid(dynObj.ToString, dynObj.ToString.IndexOf("Q2 of FY") + 1, 30)
                 ElseIf dynObj.ToString.IndexOf("Q3 of FY") <> -1 Then
-                    strTranQuarter = dynObj.ToString.Substring(dynObj.ToString.IndexOf("Q3 of FY"), 30)
+                    strTranQuarter = Mid(dynObj.ToString, dynObj.ToString.IndexOf("Q3 of FY") + 1, 30)
                 ElseIf dynObj.ToString.IndexOf("Q4 of FY") <> -1 Then
-                    strTranQuarter = dynObj.ToString.Substring(dynObj.ToString.IndexOf("Q4 of FY"), 30)
+                    strTranQuarter = Mid(dynObj.ToString, dynObj.ToString.IndexOf("Q4 of FY") + 1, 30)
                 Else
                     strTranQuarter = ""
                 End If
@@ -1549,7 +1549,7 @@ L0:
                 End If
             ElseIf strMailType = "Registration" Then
                 strFileType = "No Attachment"
-                strTAN = dynObj.ToString.Substring(dynObj.ToString.IndexOf("TAN -") + 6, 10)
+                strTAN = If(dynObj.ToString.IndexOf("TAN -") <> -1, dynObj.ToString.Substring(dynObj.ToString.IndexOf("TAN -") + 6, 10), "")
                 strfilename = ""
             Else
                 strFileType = "No Attachment"
