@@ -84,6 +84,7 @@ Partial Public Class MDIParent1
                     End
                 End If
             Else
+                GalreRen_TDS.blnExitFromExitButton = False
                 e.Cancel = True
             End If
         End If
