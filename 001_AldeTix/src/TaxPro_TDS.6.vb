@@ -437,12 +437,11 @@ Partial Module GalreRen_TDS
 
 
                             If intfirstmonth > 0 Then
-                                ' The month count adds to any months already counted for deduction
-                                ' after payment. dbl1PerctInterest keeps only this part's amount,
-                                ' while dblInterest holds both.
+                                ' The month count, dbl1PerctInterest and dblInterest add to any
+                                ' months already counted for deduction after payment.
                                 int1PerctIntMon = int1PerctIntMon + intfirstmonth
                                 dblInterest = dblInterest + (intfirstmonth * dblTDSAmt * 0.01)
-                                dbl1PerctInterest = intfirstmonth * dblTDSAmt * 0.01
+                                dbl1PerctInterest = dbl1PerctInterest + (intfirstmonth * dblTDSAmt * 0.01)
 
                             End If
                             ' This is the second part: 1.5% up to the challan month, counted from
@@ -717,7 +716,7 @@ Partial Module GalreRen_TDS
                             If intfirstmonth > 0 Then
                                 dblInterest = dblInterest + (intfirstmonth * dblTDSAmt * 0.01)
                                 int1PerctIntMon = int1PerctIntMon + intfirstmonth
-                                dbl1PerctInterest = intfirstmonth * dblTDSAmt * 0.01
+                                dbl1PerctInterest = dbl1PerctInterest + (intfirstmonth * dblTDSAmt * 0.01)
                             End If
                             ' The second part here counts from July 2010, month 7. A challan on
                             ' 15/09/2010 gives 9 − 7 + 1 = 3 months.
