@@ -41,4 +41,34 @@ Public Class NonResidentAndTcsTests
                                New Dictionary(Of Integer(), Object) From {{{3, 1}, "Scrap"}, {{4, 5}, "AAACS4321S"}, {{4, 1}, 120000}, {{5, 1}, 100000}, {{3, 3}, 1000}})
         Assert.Equal("120000", CStr(Sql("Select TotalValue From `TDS_NonSalaryTCSTransaction_" & fy & "` Where AssesseeNo=" & no & " And DeducteeName='SCRAP BUYER'")))
     End Sub
+
+    <Fact>
+    Public Sub Form27Q_OffshoreFundIncomeToAnIndividual_RateIncludesTheCess()
+        NewAssessee()
+        Ui.Messages.Clear()
+        Ui.Run(Sub() Click(List(), "lbl27Q1_Click"))
+        Dim f = OpenForm("frmNonSalaryNonResidence")
+        Dim fy = Ui.Run(Function() Field(Of Control)(f, "lblFY").Text)
+        Dim rate = Ui.Run(Function()
+                              Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprEntry_Sheet1")
+                              sheet.Cells(2, 1).Value = "OFFSHORE UNIT HOLDER"
+                              sheet.Cells(0, 1).Value = "20/06/" & fy.Substring(0, 4)
+                              sheet.Cells(1, 1).Value = "20/06/" & fy.Substring(0, 4)
+                              sheet.Cells(3, 5).Value = "AAAPU1234U"
+                              sheet.Cells(5, 1).Value = 80000
+                              ' The nature of payment is picked in the grid's list, as a user does.
+                              Dim spread = Field(Of FarPoint.Win.Spread.FpSpread)(f, "sprEntry")
+                              spread.Focus()
+                              sheet.SetActiveCell(3, 1)
+                              spread.GetType().GetMethod("StartEditing", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(spread, New Object() {Nothing})
+                              Dim combo = spread.Controls.OfType(Of ComboBox)().Single()
+                              combo.SelectedIndex = combo.Items.IndexOf("Income from units (including long-term capital gains on transfer of such units) to an offshore fund")
+                              Return Val(sheet.Cells(7, 1).Value)
+                          End Function)
+        ' From 23/07/2024 the base is 12.5, and the 4% cess the row reports is folded in: 12.5 x 1.04.
+        Assert.True(fy >= "2025-2026", "year " & fy)
+        Assert.Equal(13.0, rate)
+        Assert.Empty(Ui.Messages)
+        Ui.Run(Sub() f.Close())
+    End Sub
 End Class
