@@ -169,4 +169,23 @@ Public Class Form15GHTests
         Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error"))
         CloseForm("FrmForm15GOld")
     End Sub
+
+    <Fact>
+    Public Sub Form15GOld_DistinctiveNumbersTypedAsARange_ArePrintedAsTyped()
+        TheAssessee()
+        Dim f = OpenByMenu("Form15GOldToolStripMenuItem_Click", "FrmForm15GOld")
+        Ui.Run(Sub()
+                   Click(f, "btnNew_Click")
+                   SetText(f, "txtPAN", "ABCPD" & (DateTime.Now.Ticks Mod 10000).ToString("0000") & "D")
+                   Dim shares = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprShares_Sheet1")
+                   shares.Cells(0, 0).Text = "100"
+                   shares.Cells(0, 1).Text = "Equity"
+                   shares.Cells(0, 3).Text = "1001-1100"
+                   Click(f, "btnPreview_Click")
+               End Sub)
+        Assert.Equal("1001-1100", ReportText("txtDistinctiveShare1"))
+        Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error"))
+        CloseForm("frmPreview")
+        CloseForm("FrmForm15GOld")
+    End Sub
 End Class
