@@ -96,7 +96,7 @@ PROC_ERR:
 
         sprEntry_Sheet1.Cells(0, 5).Text = "" : sprEntry_Sheet1.Cells(1, 5).Text = "" : sprEntry_Sheet1.Cells(3, 5).Text = "" : sprEntry_Sheet1.Cells(5, 5).Text = ""
         ' The field defaults to "No" rather than blank.
-        sprEntry_Sheet1.Cells(6, 5).Text = "" : sprEntry_Sheet1.Cells(6, 5).Text = "No"
+        sprEntry_Sheet1.Cells(6, 5).Text = "" : sprEntry_Sheet1.Cells(9, 5).Text = "No"
         sprEntry_Sheet1.Cells(10, 5).Text = "" : sprEntry_Sheet1.Cells(11, 5).Text = ""
         ' A new entry takes the branch currently filtered on. When the filter is "All", the field
         ' stays empty.
