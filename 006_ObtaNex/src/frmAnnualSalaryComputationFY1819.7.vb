@@ -40,30 +40,29 @@ Partial Public Class frmAnnualSalaryComputationFY1819
     Private Sub DeleteAllTransactionToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DeleteAllTransactionToolStripMenuItem.Click
         Dim i As Integer
         If MsgBox("Do you want to Delete All Transaction?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
-            For i = 0 To sprTransDetails_Sheet1.SelectionCount - 1
                 Dim cmdSql As New SqlCommand
                 Dim strSql As String = ""
                 Dim strTableName As String
                 ' Doubling "]" keeps the year text inside the bracket quoting of the table name.
                 strTableName = "TDS_AnnualSalaryTDSTransaction_" & lblFY.Text.Replace("]", "]]")
-                ' Only ReturnType narrows this statement, so each pass deletes every row of this
-                ' return type in the year's table, whatever grid rows are selected.
-                strSql = "Delete From [" & strTableName & "] Where ReturnType=@ReturnType"
+                ' Every row of this return type and assessee in the year's table is deleted once.
+                strSql = "Delete From [" & strTableName & "] Where ReturnType=@ReturnType And AssesseeNo=@AssesseeNo"
                 Call CheckDatabaseConnection()
 
                 If blnIsMySql Then
                     ' On MySQL the year's table is named with "_" for the "-" of the year, as the form saves it.
-                    Dim cmdMySql As New MySql.Data.MySqlClient.MySqlCommand("Delete From `TDS_AnnualSalaryTDSTransaction_" & lblFY.Text.Replace("-", "_") & "` Where ReturnType=@ReturnType", cnTPTDSMySql)
+                    Dim cmdMySql As New MySql.Data.MySqlClient.MySqlCommand("Delete From `TDS_AnnualSalaryTDSTransaction_" & lblFY.Text.Replace("-", "_") & "` Where ReturnType=@ReturnType And AssesseeNo=@AssesseeNo", cnTPTDSMySql)
                     cmdMySql.Parameters.AddWithValue("@ReturnType", lblReturnType.Text)
+                    cmdMySql.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                     cmdMySql.ExecuteNonQuery()
                 Else
                     cmdSql = New SqlCommand(strSql, cnTPTDS)
                     ' The return type is sent as a parameter, not spliced into the SQL.
                     cmdSql.Parameters.AddWithValue("@ReturnType", lblReturnType.Text)
+                    cmdSql.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                     cmdSql.ExecuteNonQuery()
                 End If
-                Me.sprTransDetails_Sheet1.RemoveRows(Me.sprTransDetails_Sheet1.GetSelection(i).Row, 1)
-            Next
+                LoadAllTransaction()
             MsgBox("Deletion Process Completed Successfully.")
         End If
     End Sub
