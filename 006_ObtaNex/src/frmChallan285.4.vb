@@ -35,7 +35,7 @@ Partial Public Class frmChallan285
         ' earlier lines are empty, a later line or the state starts the text without a separator.
         strAddress = txtAddress1.Text
         If strAddress <> "" Then
-            strAddress = strAddress & ", " & txtAddress2.Text
+            If txtAddress2.Text <> "" Then strAddress = strAddress & ", " & txtAddress2.Text
         Else
             strAddress = txtAddress2.Text
         End If
@@ -520,6 +520,7 @@ L1:
         Dim pmtLevy As String
 
         Dim objDriver As New DriverForAutomation("Chrome")
+        Try
         objDriver.Navigate("https://onlineservices.tin.egov-nsdl.com/etaxnew/tdsnontds.jsp")
         objDriver.PerformScript("sendRequest(285)")
 
@@ -602,7 +603,11 @@ L1:
         If radEpayImmediate.Checked = True Then objDriver.PerformRadioClickById("pymtMode_1")
         If radEPaySubsequentDate.Checked = True Then objDriver.PerformRadioClickById("pymtMode_2")
 
-        objDriver.DisposeForDriver(strWebbrowser)
+        Catch ex As Exception
+            MsgBox("Error at frmChallan285 : EpaymentByChrome" & vbCrLf & ex.Message, MsgBoxStyle.Information)
+        Finally
+            objDriver.DisposeForDriver(strWebbrowser)
+        End Try
 
     End Sub
 End Class
