@@ -73,7 +73,8 @@ Partial Public Class frmChallan282
 
         strAddress1 = txtAddress1.Text 'without city
         If strAddress1 <> "" Then
-            strAddress = txtAddress1.Text & ", " & txtAddress2.Text
+            strAddress = txtAddress1.Text
+            If txtAddress2.Text <> "" Then strAddress = strAddress & ", " & txtAddress2.Text
         Else
             strAddress = txtAddress2.Text
         End If
