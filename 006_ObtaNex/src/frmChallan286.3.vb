@@ -152,11 +152,11 @@ L1:
         'Address1 includes address 1,2,3,4,5 and state
         Address = txtAddress1.Text
 
-        ' Address parts 3 to 5 are added only when they are non-blank, joined by ", ". The state
+        ' Address parts 2 to 5 are added only when they are non-blank, joined by ", ". The state
         ' is added last after " - ". A blank leading part lets the next non-blank part start the
         ' text.
         If Address <> "" Then
-            Address = Address & ", " & txtAddress2.Text
+            If txtAddress2.Text <> "" Then Address = Address & ", " & txtAddress2.Text
         Else
             Address = txtAddress2.Text
         End If
