@@ -95,7 +95,7 @@ Err_Resume:
         If strAddress = "" Then
             strAddress = txtAddress2.Text
         Else
-            strAddress = strAddress & ", " & txtAddress2.Text
+            If txtAddress2.Text <> "" Then strAddress = strAddress & ", " & txtAddress2.Text
         End If
         If strAddress = "" Then
             strAddress = txtAddress3.Text
