@@ -464,6 +464,7 @@ Partial Public Class frmChallan282
 
     Sub EpaymentByChrome()
         Dim driver26 As New DriverForAutomation("Chrome")
+        Try
         Dim cboMinorHead As IList(Of IWebElement)
 
         ' Fields are filled only after sendRequest(282) has opened the challan page. Moving the
@@ -539,8 +540,10 @@ Partial Public Class frmChallan282
         driver26.PerformsendKeysByName("Add_MOBILE", txtMobile.Text)
 
 
-        ' The driver is disposed only after every field has been sent.
-        driver26.DisposeForDriver(strWebbrowser)
+        ' The driver is disposed after every field has been sent, or when a step fails.
+        Finally
+            driver26.DisposeForDriver(strWebbrowser)
+        End Try
     End Sub
 
     Private Sub Panel1_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel1.Paint
