@@ -87,6 +87,7 @@ Partial Public Class frmChallan286
     ''' </summary>
     Sub EpaymentByChrome()
         Dim objAutomation As New DriverForAutomation("Chrome")
+        Try
         objAutomation.Navigate("https://onlineservices.tin.egov-nsdl.com/etaxnew/tdsnontds.jsp")
         ' Opens the 286 challan form. It must run before the field fills below, which target that
         ' form's inputs by name.
@@ -112,6 +113,8 @@ Partial Public Class frmChallan286
         objAutomation.PerformsendKeysByName("PAN", txtPAN.Text)
         objAutomation.PerformsendKeysByName("Add_EMAIL", txtEmail.Text)
         objAutomation.PerformsendKeysByName("Add_MOBILE", txtMobile.Text)
-        objAutomation.DisposeForDriver(strWebbrowser)
+        Finally
+            objAutomation.DisposeForDriver(strWebbrowser)
+        End Try
     End Sub
 End Class
