@@ -487,9 +487,8 @@ Partial Public Class frmETDSReport
             Dim strName As String = ""
             Dim lngStartRow As Long = 0
             Dim curTotalPayment, curTotalDeduction As Double
-            ' i is a Short, so the loop can address at most 32,767 result rows; more rows raise an
-            ' overflow that ends in the error handler.
-            Dim i As Short
+            ' i is an Integer, so it can index every row of the result.
+            Dim i As Integer
             Dim lngRow As Long
             For i = 0 To rsTemp.Rows.Count - 1
 
