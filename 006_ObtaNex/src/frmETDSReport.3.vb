@@ -415,9 +415,8 @@ Partial Public Class frmETDSReport
         ' without rounding.
         Dim lngTotPayMade, lngTotTDSDeduct As Double
         With Connect.GetTable(strSQL)
-            ' j is a Short, so the loop covers at most 32767 result rows. A larger count overflows
-            ' and goes to the error handler.
-            Dim j As Short
+            ' j is an Integer, so it can index every row of the result.
+            Dim j As Integer
             For j = 0 To .Rows.Count - 1
                 ' One pass can write two rows, a Total and a detail row, so the grid is checked
                 ' before each. Growing when i reaches the last row keeps a spare row past i.
