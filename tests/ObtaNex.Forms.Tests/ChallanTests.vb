@@ -50,6 +50,21 @@ Public Class ChallanTests
         CloseForm(form)
     End Sub
 
+    ' The printed 282 challan carries its total in words (the payer's counterfoil).
+    <Fact>
+    Public Sub Challan282_PrintsTheTotalInWords()
+        TheAssessee()
+        Dim f = OpenByMenu("Challan282ToolStripMenuItem_Click", "frmChallan282")
+        Ui.Run(Sub()
+                   Click(f, "btnNew_Click")
+                   SetText(f, "txtInterest", "12500")
+                   Click(f, "btnPrint_Click")
+               End Sub)
+        Assert.Contains("Twelve Thousand Five Hundred", Ui.Run(Function() ReportText("txtPayerInWords")))
+        CloseForm("frmPrint")
+        CloseForm("frmChallan282")
+    End Sub
+
     <Theory>
     <InlineData("ChallancumReturn26QCToolStripMenuItem_Click", "frmForm26QC", "TDS_Form26QC", "txtLandlordPAN", "LandlordPAN")>
     <InlineData("challan26QD_Click", "frmForm26QD", "TDS_Form26QD", "txtPayeePAN", "PayeePAN")>
