@@ -91,4 +91,24 @@ Public Class SalaryYearTests
                End Sub)
         Assert.Equal(0L, CLng(Sql("Select Count(*) From `TDS_AnnualSalaryTDSTransaction_" & fy.Replace("-", "_") & "` Where AssesseeNo=" & no)))
     End Sub
+
+    ' Delete All in one deductor's computation leaves another deductor's year alone.
+    <Fact>
+    Public Sub AnnualComputation_DeleteAllKeepsOtherDeductorsRows()
+        Dim other = NewAssessee()
+        Dim fy = SaveSalaryYear(59800)
+        Dim no = NewAssessee()
+        SaveSalaryYear(61000)
+        Dim annual = OpenForm("frmAnnualSalaryComputationFY1819")
+        Ui.Run(Sub()
+                   Click(annual, "btnF6_Click")
+                   Dim list = Field(Of FarPoint.Win.Spread.FpSpread)(annual, "sprTransDetails")
+                   Dim rect = CType(list.GetType().GetMethod("CellRect", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(list, New Object() {0, 2}), Drawing.Rectangle)
+                   GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(list, New Object() {New MouseEventArgs(MouseButtons.Left, 1, rect.X + 3, rect.Y + 3, 0)})
+                   Click(annual, "DeleteAllTransactionToolStripMenuItem_Click")
+               End Sub)
+        Dim table = "`TDS_AnnualSalaryTDSTransaction_" & fy.Replace("-", "_") & "`"
+        Assert.Equal(0L, CLng(Sql("Select Count(*) From " & table & " Where AssesseeNo=" & no)))
+        Assert.Equal(1L, CLng(Sql("Select Count(*) From " & table & " Where AssesseeNo=" & other)))
+    End Sub
 End Class
