@@ -5,6 +5,8 @@ Imports System.Data.SqlClient
 Partial Public Class frmAssesseeIndex
     Inherits System.Windows.Forms.Form
 
+    Private blnAssesseeSaveFailed As Boolean
+
     Private Sub SaveAssesseeInfo()
         Dim strSQL As String
         Dim lstList As ListViewItem
@@ -17,6 +19,7 @@ Partial Public Class frmAssesseeIndex
 
         On Error GoTo LogError
 
+        blnAssesseeSaveFailed = False
         If blnAddNew Then
             strSQL = "Select * From TDS_AssesseeInfo Where AssesseeNo =-1"
         Else
@@ -121,6 +124,10 @@ Partial Public Class frmAssesseeIndex
             strSQL1 = "Select Max(AssesseeNo) from TDS_AssesseeInfo Where Assessee_Name ='" & strFullName.Replace("'", "''") & "' And PAN ='" & txtPAN.Text.Replace("'", "''") & "' And TAN ='" & txtTAN.Text.Replace("'", "''") & "' And Date_of_Birth ='" & mskDOB.Text.Replace("'", "''") & "'"
 
             lnNewAssesseeNo = Val(Connect.Getsqlvalue(strSQL1, Nothing).ToString)
+            If lnNewAssesseeNo = 0 Then
+                blnAssesseeSaveFailed = True
+                Exit Sub
+            End If
 
         End If  '''''''''''''''''''''''''''''''''
 
@@ -203,6 +210,7 @@ Exit_Function:
 LogError:
         Dim s As String
         s = "Error at frmAssesseeIndex : SaveAssesseeInfo"
+        blnAssesseeSaveFailed = True
         ClsError.LogError(s)
         ClsError.ReportErrors()
 
@@ -569,6 +577,9 @@ LogError:
 
 
         SaveAssesseeInfo()
+        If blnAssesseeSaveFailed Then
+            Exit Sub
+        End If
         SaveBankInfo()
         SaveDSC()
 
