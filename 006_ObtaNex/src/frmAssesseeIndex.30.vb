@@ -286,7 +286,7 @@ L3:
             strSMSMobileNumbers = txtMobile1.Text
         End If
         If blnUseMobile2ForSMS = True Then
-            If strSMSMobileNumbers = "" Then
+            If blnUseMobile1ForSMS = False Or strSMSMobileNumbers = "" Then
                 strSMSMobileNumbers = txtMobile2.Text
             Else
                 ' With both flags set, the second number is appended after the first, comma-separated.
