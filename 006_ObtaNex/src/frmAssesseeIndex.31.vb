@@ -474,8 +474,8 @@ Err_:
     Private Sub TimerAutoUpdate_Tick(sender As Object, e As EventArgs) _
         Handles TimerAutoUpdate.Tick
         ' The popup is checked on every tick and shows as a modal dialog each time both message
-        ' and link are present.
-        If String.IsNullOrEmpty(GalreRen_TDS.PopupMsg) = False And String.IsNullOrEmpty(GalreRen_TDS.PopupLink) = False Then
+        ' and link are present and it is not already open.
+        If String.IsNullOrEmpty(GalreRen_TDS.PopupMsg) = False And String.IsNullOrEmpty(GalreRen_TDS.PopupLink) = False And frmPopup.Visible = False Then
             frmPopup.ShowDialog()
             frmPopup.BringToFront()
         End If
