@@ -14,9 +14,10 @@ Partial Public Class frmAssesseeIndex
                     proc.Kill()
                     ' At most 5 seconds each, so ten stuck processes delay about 50 seconds.
                     proc.WaitForExit(5000)
-                    proc.Dispose()
                 Catch ex As Exception
 
+                Finally
+                    proc.Dispose()
                 End Try
             Next
 
