@@ -71,6 +71,8 @@ Partial Public Class frmAssesseeIndex
                         p.Kill()
                         p.WaitForExit(3000)
                     Catch
+                    Finally
+                        p.Dispose()
                     End Try
                 Next
 
@@ -90,9 +92,12 @@ Partial Public Class frmAssesseeIndex
             Return True
 
         Catch ex As Exception
-            IO.File.AppendAllText(
+            Try
+                IO.File.AppendAllText(
         IO.Path.Combine(driverFolder, "UpdateError.txt"),
         DateAndTime.Now & " " & ex.ToString() & vbCrLf)
+            Catch
+            End Try
             Return False
         End Try
     End Function
