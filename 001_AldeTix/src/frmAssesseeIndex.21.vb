@@ -128,8 +128,9 @@ Partial Public Class frmAssesseeIndex
                 Try
                     runningProcess.Kill()
                     runningProcess.WaitForExit(5000)
-                    runningProcess.Dispose()
                 Catch ex As Exception
+                Finally
+                    runningProcess.Dispose()
                 End Try
             Next
 
