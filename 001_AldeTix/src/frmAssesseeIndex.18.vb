@@ -477,7 +477,7 @@ ErrHandle:
         Call LoadSMSOption()
         If blnUseMobile1ForSMS = True Then strSMSMobileNumbers = txtMobile1.Text
         If blnUseMobile2ForSMS = True Then
-            If strSMSMobileNumbers = "" Then
+            If blnUseMobile1ForSMS = False Or strSMSMobileNumbers = "" Then
                 strSMSMobileNumbers = txtMobile2.Text
             Else
                 strSMSMobileNumbers = strSMSMobileNumbers & "," & txtMobile2.Text
