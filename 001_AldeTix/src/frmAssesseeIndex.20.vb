@@ -91,8 +91,9 @@ Partial Public Class frmAssesseeIndex
     ''' tick.
     ''' </summary>
     Private Sub TimerAutoUpdate_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerAutoUpdate.Tick
-        ' The popup needs both a message and a link; either one empty skips it.
-        If Not String.IsNullOrEmpty(PopupMsg) And Not String.IsNullOrEmpty(PopupLink) Then
+        ' The popup needs both a message and a link; either one empty skips it, and so does a
+        ' popup that is already open.
+        If Not String.IsNullOrEmpty(PopupMsg) And Not String.IsNullOrEmpty(PopupLink) And frmPopup.Visible = False Then
             frmPopup.ShowDialog()
             frmPopup.BringToFront()
         End If
