@@ -330,10 +330,13 @@ Partial Public Class frmAssesseeIndex
         ' The lilac is set before focus moves, so txtEmail2 is already repainted when cboGender's
         ' own GotFocus turns that combo white.
         Me.txtEmail2.BackColor = Color.FromArgb(CType(CType(242, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(255, Byte), Integer))
-        ' Leaving txtEmail2 always sends focus to cboGender, so the tab order set on the form is
-        ' not followed after this field. No group is brought to the front here, so cboGender must
-        ' already be visible in the current layout for the jump to be seen.
-        cboGender.Focus()
+        ' Tabbing forward out of txtEmail2 sends focus to cboGender, so the tab order set on the
+        ' form is not followed after this field. A mouse click or a key with a modifier keeps the
+        ' user's chosen target. No group is brought to the front here, so cboGender must already
+        ' be visible in the current layout for the jump to be seen.
+        If Control.MouseButtons = MouseButtons.None AndAlso Control.ModifierKeys = Keys.None Then
+            cboGender.Focus()
+        End If
     End Sub
     Private Sub txtFAXNo_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtFAXNo.Enter
         txtFAXNo.SelectAll()
