@@ -8,9 +8,12 @@ Imports System.ComponentModel
 Partial Public Class frmAssesseeIndex
     Inherits Form
 
+    Private blnAssesseeSaveFailed As Boolean
+
     Private Sub SaveAssesseeInfo()
         Dim strSql As String
         Dim lvw As ListViewItem
+        blnAssesseeSaveFailed = False
         If blnAddNew = True Then
             strSql = "Select * From TDS_AssesseeInfo Where AssesseeNo =-1"
         Else
@@ -93,6 +96,10 @@ Partial Public Class frmAssesseeIndex
             Dim strQry As String
             strQry = "Select Max(AssesseeNo) from TDS_AssesseeInfo Where Assessee_Name ='" & StrName.Replace("'", "''") & "' And PAN ='" & txtPAN.Text.Replace("'", "''") & "' And TAN ='" & txtTAN.Text.Replace("'", "''") & "' And Date_of_Birth ='" & mskDOB.Text.Replace("'", "''") & "'"
             lnNewAssesseeNo = CLng(Val(Getsqlvalue(strQry, Nothing).ToString))
+            If lnNewAssesseeNo = 0 Then
+                blnAssesseeSaveFailed = True
+                Exit Sub
+            End If
         End If
 
         Dim dt1 As DataTable
@@ -357,6 +364,7 @@ HandleErr:
             If lstList.SelectedItems.Count = 0 Then Exit Sub
         End If
         SaveAssesseeInfo()
+        If blnAssesseeSaveFailed = True Then Exit Sub
         SaveBankInfo()
         SaveDSC()
         If blnAddNew = True Then
