@@ -77,4 +77,54 @@ Public Class ClientListTests
         Assert.Contains("Deleted Successfully", Ui.Messages)
         Assert.Null(Sql("Select AssesseeNo from TDS_AssesseeInfo where AssesseeNo=" & no))
     End Sub
+
+    <Fact>
+    Public Sub CopyFromDeductor_CopiesTheRoadToTheResponsiblePerson()
+        Program.Start()
+        Dim pan = "ZQXPR" & (DateTime.Now.Ticks Mod 10000).ToString("0000") & "K"
+        Ui.Run(Sub()
+                   SetText("txtSearch", "")
+                   Click("btnAdd_Click")
+                   SetText("txtPAN", pan)
+                   SetText("txtTAN", "MUMR12345Q")
+                   SetText("txtFName", "Road")
+                   SetText("txtLName", "Deductor")
+                   SetText("txtRoad", "MG ROAD")
+                   Click("btnCopyFromDeductor_Click")
+                   Click("btnSave_Click")
+               End Sub)
+        Dim no = CStr(Sql("Select AssesseeNo from TDS_AssesseeInfo where PAN='" & pan & "'"))
+        Assert.False(String.IsNullOrEmpty(no), "not saved; messages: " & String.Join(" | ", Ui.Messages))
+        Assert.Equal("MG ROAD", CStr(Sql("Select PRRoad from TDS_TDSAuthority where AssesseeNo=" & no)))
+    End Sub
+
+    <Fact>
+    Public Sub FilterSearchWithTANTicked_ListsOnlyAssesseesWithATAN()
+        Program.Start()
+        Dim n = DateTime.Now.Ticks Mod 10000
+        Dim city = "TANCITY" & n.ToString("0000")
+        Dim listed = Ui.Run(Function()
+                                SetText("txtSearch", "")
+                                For Each tan In {"PNET12345Q", ""}
+                                    Click("btnAdd_Click")
+                                    SetText("txtPAN", "ZQXPT" & ((n + tan.Length) Mod 10000).ToString("0000") & "L")
+                                    SetText("txtTAN", tan)
+                                    SetText("txtFName", "TAN")
+                                    SetText("txtLName", If(tan = "", "WITHOUT", "WITH"))
+                                    SetText("txtCity", city)
+                                    Click("btnSave_Click")
+                                Next
+                                SetText("txtSearch", city)
+                                Click("CityToolStripMenuItem_Click")
+                                Dim chk = Field(Of CheckBox)(List(), "chkTAN")
+                                chk.Checked = True
+                                Try
+                                    Dim lst = Field(Of ListView)(List(), "lstList")
+                                    Return lst.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(0).Text).ToList()
+                                Finally
+                                    chk.Checked = False
+                                End Try
+                            End Function)
+        Assert.Equal({"TAN WITH"}, listed)
+    End Sub
 End Class
