@@ -18,6 +18,8 @@ Imports OpenQA.Selenium
 Partial Public Class frmOnlineUpload
     Inherits System.Windows.Forms.Form
 
+    Private Declare Function SetForegroundWindow Lib "user32" (ByVal hWnd As IntPtr) As Boolean
+
     ''' <summary>
     ''' Opens the online-services login page in a browser, waits for it to load, and fills in the
     ''' login ID from txtUserID.
@@ -46,10 +48,11 @@ Partial Public Class frmOnlineUpload
             System.Windows.Forms.Application.DoEvents()
         End While
 NSDLLogin_Retry:
-        ' readyState 4 is READYSTATE_COMPLETE. The count measures loop passes, not time, so 500
-        ' passes can pass quickly.
+        ' readyState 4 is READYSTATE_COMPLETE. Each pass waits 100 ms, so 500 passes give the
+        ' page about 50 seconds.
         While Not ie.readyState = 4
             System.Windows.Forms.Application.DoEvents()
+            System.Threading.Thread.Sleep(100)
             cnt = cnt + 1
             If cnt > 500 Then
                 cnt = 0
@@ -85,10 +88,9 @@ NSDLLogin_Retry:
         End While
 
         ie.Document.Forms("logonForm").elements("userid").Value = txtUserID.Text
-        ie.Document.Forms("logonForm").elements("userId").onchange()
+        ie.Document.Forms("logonForm").elements("userid").onchange()
 
-        ie.ZOrder()
-        ie.bringtofront()
+        SetForegroundWindow(New IntPtr(CLng(ie.HWND)))
         Cursor = Cursors.Default
 NSDLLogin_Exit:
         Exit Sub

@@ -28,15 +28,18 @@ Partial Public Class frmTDSCPCQuickLinks
         If String.IsNullOrEmpty(txtTAN.Text) Then
             Me.Cursor = Cursors.Default
             MsgBox("Provide TAN of Deductor for Login on TRACES Portal.")
+            driverForAutomation.DisposeForDriver(strWebbrowser)
             Exit Sub
         End If
 
         If String.IsNullOrEmpty(strPass) Then
             Me.Cursor = Cursors.Default
             MsgBox("Provide Login Password of Deductor for Login on TRACES Portal.")
+            driverForAutomation.DisposeForDriver(strWebbrowser)
             Exit Sub
         End If
 
+        Try
         driverForAutomation.Navigate("https://traces.tdscpc.gov.in/auth/login/loginScreen")
 
         ' This polls once a second with no upper limit.
@@ -84,7 +87,12 @@ Partial Public Class frmTDSCPCQuickLinks
         Dim changeButton = wait.Until(Function(d) d.FindElement(By.XPath("(//span[contains(text(),'Profile')])[2]")))
         changeButton.Click()
 
-        driverForAutomation.DisposeForDriver(strWebbrowser)
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        Finally
+            driverForAutomation.DisposeForDriver(strWebbrowser)
+            Me.Cursor = Cursors.Default
+        End Try
 
     End Sub
 

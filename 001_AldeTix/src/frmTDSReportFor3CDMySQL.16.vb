@@ -24,24 +24,17 @@ Partial Public Class frmTDSReportFor3CDMySQL
         Dim dblInterestPaid As Double
 
         CheckDatabaseConnection()
-        ' Existing rows for this assessee and FY are removed first, so regenerating replaces the
-        ' summary instead of adding to it.
-        strSql = "Delete From TDS_TDSInterestPaidSummary_3CD Where AssesseeNo = @AssesseeNo And FY = @FY"
-        CheckDatabaseConnection()
-        mysqlCmd = New MySql.Data.MySqlClient.MySqlCommand(strSql, cnTPTDSMySql)
-        mysqlCmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
-        mysqlCmd.Parameters.AddWithValue("@FY", lblFY.Text)
-        mysqlCmd.ExecuteNonQuery()
-        mysqlCmd = Nothing
 
-        ' The delete above leaves this select with no rows, but it loads the table's schema into
-        ' dtChallanSummary. This adapter's select is also what MySqlCommandBuilder uses to build
-        ' the INSERT, so it must stay on TDS_TDSInterestPaidSummary_3CD.
+        ' The old rows are still saved at this point, so they are cleared from the table after the
+        ' fill, which loads the table's schema into dtChallanSummary. This adapter's select is
+        ' also what MySqlCommandBuilder uses to build the INSERT, so it must stay on
+        ' TDS_TDSInterestPaidSummary_3CD.
         strSql = "Select * From TDS_TDSInterestPaidSummary_3CD Where AssesseeNo = @AssesseeNo And FY = @FY"
         MySqlAdapter = New MySql.Data.MySqlClient.MySqlDataAdapter(strSql, cnTPTDSMySql)
         MySqlAdapter.SelectCommand.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
         MySqlAdapter.SelectCommand.Parameters.AddWithValue("@FY", lblFY.Text)
         MySqlAdapter.Fill(dtChallanSummary)
+        dtChallanSummary.Clear()
 
         ' Revised takes precedence when both status cells are true. When neither is true, the
         ' field keeps whatever value it held before.
@@ -52,14 +45,16 @@ Partial Public Class frmTDSReportFor3CDMySQL
         End If
 
         If CheckTableExist("TDS_ComputationChallan") = True Then
-            ' The challans are not filtered by FY here; the year is applied below. Only
+            ' The challans are filtered by their FY column, so a later year's challans are not
+            ' counted; a March deduction deposited in April stays in its year. Only
             ' Original-return rows that are not marked deleted and that have positive interest, a
             ' challan number and a deposit date are read. Distinct collapses identical
             ' interest/challan/BSR/date lines into one.
-            strSql = "Select Distinct Interest,ChallanNo,BSRCode,DateOfDeposit From TDS_ComputationChallan Where AssesseeNo = @AssesseeNo And ReturnType='Original' And IfNull(UpdationMode,'') Not IN ('Delete')  And Interest > 0 And ChallanNo <> '' And DateOfDeposit <> '' "
+            strSql = "Select Distinct Interest,ChallanNo,BSRCode,DateOfDeposit From TDS_ComputationChallan Where AssesseeNo = @AssesseeNo And ReturnType='Original' And IfNull(UpdationMode,'') Not IN ('Delete')  And Interest > 0 And ChallanNo <> '' And DateOfDeposit <> '' And FY = @FY "
             CheckDatabaseConnection()
             mysqlCmd = New MySql.Data.MySqlClient.MySqlCommand(strSql, cnTPTDSMySql)
             mysqlCmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
+            mysqlCmd.Parameters.AddWithValue("@FY", lblFY.Text)
             mySqlReader = mysqlCmd.ExecuteReader
             Do While mySqlReader.Read
                 strDateOfPayment = mySqlReader("DateOfDeposit").ToString
@@ -67,7 +62,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 If strDateOfPayment <> "" Then
                     dateDateOfDeposit = CDate(strDateOfPayment)
                     ' Only a lower bound is applied: for FY "2023-2024" deposits on or after
-                    ' "01/04/2023" are kept, and later deposits are not cut off. CDate reads both
+                    ' "01/04/2023" are kept. CDate reads both
                     ' strings with the current culture, so "01/04/" means 1 April only under a
                     ' day-first date format.
                     If dateDateOfDeposit >= CDate("01/04/" & Strings.Left(lblFY.Text, 4)) Then
@@ -99,9 +94,8 @@ Partial Public Class frmTDSReportFor3CDMySQL
             mysqlCmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
             mysqlCmd.Parameters.AddWithValue("@FY", lblFY.Text)
             mySqlReader = mysqlCmd.ExecuteReader
-            ' Only the first record read is used, so at most one 26QB row is added however many
-            ' match.
-            If mySqlReader.Read = True Then
+            ' One 26QB row is added for each matching record.
+            Do While mySqlReader.Read
                 If Val(mySqlReader("InterestPaid").ToString) > 0 Then
                     Dim dr As DataRow
                     dr = dtChallanSummary.NewRow
@@ -117,10 +111,21 @@ Partial Public Class frmTDSReportFor3CDMySQL
                     dr("BSRCode") = String.Empty
                     dtChallanSummary.Rows.Add(dr)
                 End If
-            End If
+            Loop
             mySqlReader.Close()
             mysqlCmd = Nothing
         End If
+
+        ' Existing rows for this assessee and FY are removed only after every new row has been
+        ' gathered, so regenerating replaces the summary and an error in an earlier step leaves
+        ' the saved summary as it was.
+        strSql = "Delete From TDS_TDSInterestPaidSummary_3CD Where AssesseeNo = @AssesseeNo And FY = @FY"
+        CheckDatabaseConnection()
+        mysqlCmd = New MySql.Data.MySqlClient.MySqlCommand(strSql, cnTPTDSMySql)
+        mysqlCmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
+        mysqlCmd.Parameters.AddWithValue("@FY", lblFY.Text)
+        mysqlCmd.ExecuteNonQuery()
+        mysqlCmd = Nothing
 
         Dim cb As New MySql.Data.MySqlClient.MySqlCommandBuilder(MySqlAdapter)
         cb.DataAdapter.Update(dtChallanSummary)

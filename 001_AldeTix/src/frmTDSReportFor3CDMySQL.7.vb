@@ -21,6 +21,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
     Private Sub GetForm26QTotalAmtDetail(strSection As String, strNatureOfPayment As String)
         'To Get Form 26Q's Total Amount Field Detail
         Dim myReader As MySqlDataReader
+        Dim exError As Exception = Nothing
         ' From here on, any runtime error jumps to ErrHandler, which shows a message and leaves
         ' through CleanUp. This covers the database calls and the Val conversions. Amounts added
         ' by earlier queries or quarters stay added, so after an error the totals hold only part
@@ -98,15 +99,14 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 End If
                 myReader.Close()
                 cmd = Nothing
-                ' Column 5 uses the column 4 filter with two differences: A is excluded as well,
-                ' and B is not. Example: two rows with tax deducted, one of 1000 with an empty
-                ' reason and one of 500 with reason A. They give column 4 = 1500, column 5 = 1000
+                ' Column 5 uses the column 4 filter, with A excluded as well. Example: two rows
+                ' with tax deducted, one of 1000 with an empty reason and one of 500 with reason A. They give column 4 = 1500, column 5 = 1000
                 ' and column 7 = 500.
                 str = "Select IfNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From " & strTable26Q1 _
                     & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" _
                     & " And IfNull(UpdationMode,'') Not IN ('Delete') " _
                     & " And SectionCode Like @SectionCode" _
-                    & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And IfNull(TotalTaxDeducted,0) > 0"
+                    & " And Left(ReasonForNonDed,1) Not IN ('A','B','T','Y','S','Z','R') And IfNull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -125,7 +125,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                     & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" _
                     & " And IfNull(UpdationMode,'') Not IN ('Delete') " _
                     & " And SectionCode Like @SectionCode" _
-                    & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And IfNull(TotalTaxDeducted,0) > 0"
+                    & " And Left(ReasonForNonDed,1) Not IN ('A','B','T','Y','S','Z','R') And IfNull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -232,7 +232,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                     & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" _
                     & " And IfNull(UpdationMode,'') Not IN ('Delete') " _
                     & " And SectionCode Like @SectionCode" _
-                    & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And IfNull(TotalTaxDeducted,0) > 0"
+                    & " And Left(ReasonForNonDed,1) Not IN ('A','B','T','Y','S','Z','R') And IfNull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -248,7 +248,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                     & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" _
                     & " And IfNull(UpdationMode,'') Not IN ('Delete') " _
                     & " And SectionCode Like @SectionCode" _
-                    & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And IfNull(TotalTaxDeducted,0) > 0"
+                    & " And Left(ReasonForNonDed,1) Not IN ('A','B','T','Y','S','Z','R') And IfNull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -347,7 +347,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                     & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" _
                     & " And IfNull(UpdationMode,'') Not IN ('Delete') " _
                     & " And SectionCode Like @SectionCode" _
-                    & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And IfNull(TotalTaxDeducted,0) > 0"
+                    & " And Left(ReasonForNonDed,1) Not IN ('A','B','T','Y','S','Z','R') And IfNull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -363,7 +363,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                     & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" _
                     & " And IfNull(UpdationMode,'') Not IN ('Delete') " _
                     & " And SectionCode Like @SectionCode" _
-                    & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And IfNull(TotalTaxDeducted,0) > 0"
+                    & " And Left(ReasonForNonDed,1) Not IN ('A','B','T','Y','S','Z','R') And IfNull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -462,7 +462,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                     & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" _
                     & " And IfNull(UpdationMode,'') Not IN ('Delete') " _
                     & " And SectionCode Like @SectionCode" _
-                    & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And IfNull(TotalTaxDeducted,0) > 0"
+                    & " And Left(ReasonForNonDed,1) Not IN ('A','B','T','Y','S','Z','R') And IfNull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -478,7 +478,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                     & " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" _
                     & " And IfNull(UpdationMode,'') Not IN ('Delete') " _
                     & " And SectionCode Like @SectionCode" _
-                    & " And Left(ReasonForNonDed,1) Not IN ('A','T','Y','S','Z','R') And IfNull(TotalTaxDeducted,0) > 0"
+                    & " And Left(ReasonForNonDed,1) Not IN ('A','B','T','Y','S','Z','R') And IfNull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -551,12 +551,17 @@ CleanUp:
             myReader.Close()
         End If
         cmd = Nothing
+        If exError IsNot Nothing Then
+            On Error GoTo 0
+            Throw exError
+        End If
         Exit Sub
-' The message names the form and method and adds the error text. Resume CleanUp clears the error
-' state, so the caller sees no failure except the message box. The totals keep whatever was added
-' before the error.
+' The message names the form and method and adds the error text. The error is kept and raised
+' again to the caller once CleanUp has run, so the caller does not take the totals as complete.
+' The totals keep whatever was added before the error.
 ErrHandler:
         MsgBox("Error at frmTDSReportFor3CD : GetForm26QTotalAmtDetail " & vbNewLine & Err.Description, MsgBoxStyle.Information)
+        exError = Err.GetException()
         Resume CleanUp
     End Sub
 #End Region

@@ -73,7 +73,8 @@ Partial Public Class frmChallan282
 
         strAddress1 = txtAddress1.Text 'without city
         If strAddress1 <> "" Then
-            strAddress = txtAddress1.Text & ", " & txtAddress2.Text
+            strAddress = txtAddress1.Text
+            If txtAddress2.Text <> "" Then strAddress = strAddress & ", " & txtAddress2.Text
         Else
             strAddress = txtAddress2.Text
         End If
@@ -227,7 +228,7 @@ Partial Public Class frmChallan282
         Report.SetCrText(Report.ReportToView, "txtChallanDate", mskChallanDate.Text)
 
         Dim sInrupessWords As String = ""
-        If Val(txtTotal.Text) = "" Then
+        If txtTotal.Text = "" Then
         Else
             sInrupessWords = AmtToWords(Val(txtTotal.Text)) & " only"
         End If
@@ -463,6 +464,7 @@ Partial Public Class frmChallan282
 
     Sub EpaymentByChrome()
         Dim driver26 As New DriverForAutomation("Chrome")
+        Try
         Dim cboMinorHead As IList(Of IWebElement)
 
         ' Fields are filled only after sendRequest(282) has opened the challan page. Moving the
@@ -538,8 +540,10 @@ Partial Public Class frmChallan282
         driver26.PerformsendKeysByName("Add_MOBILE", txtMobile.Text)
 
 
-        ' The driver is disposed only after every field has been sent.
-        driver26.DisposeForDriver(strWebbrowser)
+        ' The driver is disposed after every field has been sent, or when a step fails.
+        Finally
+            driver26.DisposeForDriver(strWebbrowser)
+        End Try
     End Sub
 
     Private Sub Panel1_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel1.Paint
