@@ -1527,14 +1527,14 @@ L0:
 
                 For i = 1 To msg.Attachments.Count
 
-                    If msg.Attachments(1).FileName.EndsWith(".pdf") Then
+                    If msg.Attachments.Item(i).FileName.EndsWith(".pdf") Then
                         strFileType = "PDF"
-                    ElseIf msg.Attachments(1).FileName.EndsWith(".zip") Then
+                    ElseIf msg.Attachments.Item(i).FileName.EndsWith(".zip") Then
                         strFileType = "ZIP"
                     End If
                     If strFileType <> "" Then
-                        strTAN = msg.Attachments(1).FileName.ToString.Substring(0, 10)
-                        strfilename = msg.Attachments(1).FileName
+                        strTAN = msg.Attachments.Item(i).FileName.ToString.Substring(0, 10)
+                        strfilename = msg.Attachments.Item(i).FileName
                         If strTAN.Contains(" ") = True Then
                             strTAN = ""
                         Else
@@ -1616,9 +1616,9 @@ L0:
                 For i = 1 To msg.Attachments.Count
                     Dim strAttachpath As String
                     'FileType and File Name
-                    If msg.Attachments(1).FileName.EndsWith(".pdf") Then
+                    If msg.Attachments.Item(i).FileName.EndsWith(".pdf") Then
                         strFileType = "PDF"
-                    ElseIf msg.Attachments(1).FileName.EndsWith(".zip") Then
+                    ElseIf msg.Attachments.Item(i).FileName.EndsWith(".zip") Then
                         strFileType = "ZIP"
                     End If
                     If strFileType <> "" Then
@@ -1632,15 +1632,8 @@ L0:
                         If Dir(strAttachmentSmtpPath) <> "" Then
                             Exit For
                         Else
-                            Dim ixCDO As CDO.IBodyPart = Nothing
-
-                            For Each ixCDO In msg.Attachments
-                                ' Save the attchments contents into the file
-                                If ixCDO.FileName = msg.Attachments.Item(i).FileName Then
-                                    ixCDO.SaveToFile(strAttachmentSmtpPath)
-                                    Exit For
-                                End If
-                            Next
+                            ' Save the attchments contents into the file
+                            msg.Attachments.Item(i).SaveToFile(strAttachmentSmtpPath)
 
                         End If
                         Exit For
