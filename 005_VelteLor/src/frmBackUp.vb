@@ -146,9 +146,6 @@ TryAgain:
         ' non-empty folder. An ExecuteScalar result of Nothing compares equal to "" in Visual
         ' Basic, so no rows means no copy.
         If Not strTDSConnectionString = "" Then
-            If cnTPTDS.State = ConnectionState.Open Then cnTPTDS.Close()
-            cnTPTDS = New SqlConnection(strTDSConnectionString)
-            cnTPTDS.Open()
             strSharedFolderPath = New SqlCommand(strSQL, cnTPTDS).ExecuteScalar
             If Not strSharedFolderPath = "" Then
                 CopyDirectory(strSharedFolderPath, strDestFolderPath)
