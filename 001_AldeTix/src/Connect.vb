@@ -234,7 +234,8 @@ L1:
     End Function
 
     '----To Run the Query----such as Insert,Update,Delete---
-    Public Shared Sub RunSql(ByVal sql As String)
+    ''' <summary>Reports its own error, and returns True only when the statement ran.</summary>
+    Public Shared Function RunSql(ByVal sql As String) As Boolean
         On Error GoTo L1
         If blnIsMySql = False Then
             Dim cmd As New SqlCommand
@@ -256,8 +257,9 @@ L1:
             cmd = Nothing
             cnTPTDSMySql.Close()
         End If
+        RunSql = True
 L0:
-        Exit Sub
+        Exit Function
 L1:
         ' MySQL reports adding a column that already exists with this text, so such statements
         ' fail silently here; every other error is shown.
@@ -268,7 +270,7 @@ L1:
         End If
 
         Resume L0
-    End Sub
+    End Function
 
     '----To Run the Query----such as Insert,Update,Delete---
     Public Shared Sub RunSqlResumeNext(ByVal sql As String)
@@ -325,7 +327,8 @@ L1:
     End Sub
 
     '----When for the Grid Using the Datatable and to save that-----
-    Public Shared Sub UpdateDataSet(ByVal strsql As String, ByVal dtDataTable As DataTable)
+    ''' <summary>Reports its own error, and returns True only when the table was written.</summary>
+    Public Shared Function UpdateDataSet(ByVal strsql As String, ByVal dtDataTable As DataTable) As Boolean
         On Error GoTo L1
 
         If blnIsMySql = False Then
@@ -347,14 +350,15 @@ L1:
             cbuild = New MySqlCommandBuilder(adp)
             adp.Update(dtDataTable)
         End If
+        UpdateDataSet = True
 
 L0:
-        Exit Sub
+        Exit Function
 L1:
         Call LogError("Error at Connect Function ")
         Call ReportErrors()
         Resume L0
-    End Sub
+    End Function
     ''' <summary>
     ''' Affects only the calling thread, so call it on the UI thread before dates are shown or
     ''' parsed. Other culture settings are kept; only the date patterns change, and the long pattern

@@ -62,10 +62,8 @@ Partial Public Class frmAssesseeIndex
         Dim strSql As String
         ' The row is only flagged, not deleted, so the unhide screen can bring it back.
         strSql = "Update TDS_AssesseeInfo Set HideFlag=1 Where AssesseeNo=" & lnAssesseeNo.ToString & ""
-        RunSql(strSql)
-        ' RunSql shows its own error and clears it, so the stored flag is read back: the item
-        ' stays in the list when the update did not take.
-        If Val(Getsqlvalue("Select HideFlag From TDS_AssesseeInfo Where AssesseeNo=" & lnAssesseeNo.ToString, Nothing)) <> 1 Then Exit Sub
+        ' RunSql shows its own error: the item stays in the list when the update did not run.
+        If Not RunSql(strSql) Then Exit Sub
         ' Removed from the list without reloading it.
         lstList.Items.Remove(objItem)
 

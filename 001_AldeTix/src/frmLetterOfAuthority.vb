@@ -179,8 +179,7 @@ L1:
         objDataRow.Item("CurrDate") = txtCurrDate.Text
 
         objDataTable.Rows.Add(objDataRow)
-        Connect.UpdateDataSet(strSQL, objDataTable)
-        blnSaved = objDataTable.GetChanges() Is Nothing
+        blnSaved = Connect.UpdateDataSet(strSQL, objDataTable)
 
 L0:
         Exit Sub

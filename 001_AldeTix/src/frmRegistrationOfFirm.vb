@@ -323,8 +323,7 @@ L1:
         drNew.Item("WitnessAddress2") = txtWitnessAddress2.Text
 
         dtTemp.Rows.Add(drNew)
-        UpdateDataSet(strSQL, dtTemp)
-        If dtTemp.GetChanges() IsNot Nothing Then blnSaveFailed = True
+        If Not UpdateDataSet(strSQL, dtTemp) Then blnSaveFailed = True
 
 
 L0:
@@ -369,8 +368,7 @@ L1:
             dtTemp.Rows.Add(drNew)
         Next
 
-        UpdateDataSet(strSQL, dtTemp)
-        If dtTemp.GetChanges() IsNot Nothing Then blnSaveFailed = True
+        If Not UpdateDataSet(strSQL, dtTemp) Then blnSaveFailed = True
 
 
 L0:
@@ -415,8 +413,7 @@ L1:
             dtTemp.Rows.Add(drNew)
         Next
 
-        UpdateDataSet(strSQL, dtTemp)
-        If dtTemp.GetChanges() IsNot Nothing Then blnSaveFailed = True
+        If Not UpdateDataSet(strSQL, dtTemp) Then blnSaveFailed = True
 
 
 L0:

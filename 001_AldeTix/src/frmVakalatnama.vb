@@ -141,7 +141,7 @@ L1:
         objDR("AdvCity") = cboAdvCity.Text
 
         ObjDT.Rows.Add(objDR)
-        UpdateDataSet(strSql, ObjDT)
+        If Not UpdateDataSet(strSql, ObjDT) Then blnSaveFailed = True
 L0:
         Exit Sub
 L1:

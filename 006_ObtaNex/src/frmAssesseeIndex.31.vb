@@ -444,11 +444,9 @@ Err_:
 
         strSql = "Update TDS_AssesseeInfo Set HideFlag=1 " &
                         "Where AssesseeNo=" & GalreRen_TDS.lnAssesseeNo.ToString
-        Connect.RunSql(strSql)
 
-        ' RunSql shows its own error and clears it, so the stored flag is read back: the row
-        ' stays in the list when the update did not take.
-        If Val(Connect.Getsqlvalue("Select HideFlag From TDS_AssesseeInfo Where AssesseeNo=" & GalreRen_TDS.lnAssesseeNo.ToString, Nothing)) <> 1 Then Exit Sub
+        ' RunSql shows its own error: the row stays in the list when the update did not run.
+        If Not Connect.RunSql(strSql) Then Exit Sub
         lstList.Items.Remove(selItem)
     End Sub
 
