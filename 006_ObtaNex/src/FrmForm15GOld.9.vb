@@ -156,10 +156,6 @@ L1:
 
         ' A fresh ReportDocument replaces the shared ReportToView on each print, so nothing from
         ' the previous report carries over.
-        If ReportToView IsNot Nothing Then
-            ReportToView.Close()
-            ReportToView.Dispose()
-        End If
         ReportToView = Nothing
         ReportToView = New ReportDocument
 
