@@ -114,9 +114,7 @@ Partial Public Class frmDeducteeMaster
                     ' ended.
                     blnPANVerificationProcess = False
                     blnOnlyPANVerification = False
-                    Me.Cursor = Cursors.Default
-                    blnStop = False
-                    Exit Sub
+                    GoTo L0
                 End If
             End If
         Next
@@ -199,9 +197,7 @@ L1:
 
                     blnPANVerificationProcess = False
                     blnOnlyPANVerification = False
-                    Me.Cursor = Cursors.Default
-                    blnStop = False
-                    Exit Sub
+                    GoTo L0
                 End If
             End If
         Next

@@ -405,11 +405,11 @@ ErrPart:
         ' With the last argument True only certificates that validate are returned, so an expired
         ' or untrusted one counts as absent below.
         Dim myCertificates As System.Security.Cryptography.X509Certificates.X509Certificate2Collection = store.Certificates.Find(System.Security.Cryptography.X509Certificates.X509FindType.FindByIssuerName, "", True)
+        store.Close()
 
         ' Check for valid or invalid existing certificate
         If myCertificates.Count = 0 Then
             MessageBox.Show("You don't have any valid digital certificate installed. Digital Signing of Certificate Failed. Checked USB Token is pluged in or not.", "Information", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
-            store.Close()
             Exit Sub
         End If
 
@@ -423,7 +423,6 @@ ErrPart:
                 objCert = selobj(0)
             Else
                 MessageBox.Show("Certificate not found")
-                store.Close()
                 Exit Sub
             End If
         End If
@@ -450,7 +449,6 @@ ErrPart:
 
         Next File
         MsgBox(Processed.ToString & " file(s) signed successfully." + Environment.NewLine + "Signed Certificates available at " + strSignedFormPath)
-        store.Close()
         Me.Cursor = Cursors.Default
         Exit Sub
 

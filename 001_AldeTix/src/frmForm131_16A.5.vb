@@ -242,7 +242,6 @@ Partial Public Class frmForm131_16A
                 rowCertificate("FormDate") = mskDate.Text
 
                 dtCertificate.Rows.Add(rowCertificate)
-SkipCertificate:
                 '##: Payment Summary Insert here...
 
                 If Not blnIsMySql Then
@@ -483,7 +482,6 @@ NextDeducteePAN:
                 rowCertificate("FormPlace") = txtPlace.Text
                 rowCertificate("FormDate") = mskDate.Text
                 dtCertificate.Rows.Add(rowCertificate)
-SkipCertificate1:
                 If Not blnIsMySql Then
                     strSQL = "Select A.AmountPaid, A.ReturnSecCode as SectionCode, A.PaymentDate From " & strCertificateTable & " A Left Join  (Select AssesseeNo, ReturnType, ChallanID From " & strChallanTable & " Where AssesseeNo =" + lblAssesseeNo.Text + " And ReturnType = '" + IIf(blnRevised = True, "Revised", "Original") + "'  ) B on A.AssesseeNo = B.AssesseeNo and A.ReturnType = B.ReturnType And A.TagedChallanID = B.ChallanID" + _
                              " Where A.AssesseeNo =" + lblAssesseeNo.Text + " And A.ReturnType = '" + IIf(blnRevised = True, "Revised", "Original") + "' And A.Quarter='" & SqlText(cboQuarter.Text) & "' And DeducteeName = '" & SqlText(strDeducteeName) & "' And A.PAN IN ('','PANNOTAVBL','PANAPPLIED','PANINVALID') And isnull(A.UpdationMode,'') Not IN ('Delete') "

@@ -287,9 +287,6 @@ Public Class frmImportAssessee
                         If dtblAssessee.Columns.Contains("TRACESTaxPayerPassword") = True Then
                             drAssesseeInfo.Item("TaxPayerPassword") = IIf(IsDBNull(dtblAssessee.Rows(X).Item("TRACESTaxPayerPassword")), "", dtblAssessee.Rows(X).Item("TRACESTaxPayerPassword")).ToString.Trim
                         End If
-                        ' Any error here or in later source rows goes to the handler, which shows
-                        ' a message, and the collected rows are not saved.
-                        On Error GoTo Err_Handler
                         dtblAssesseeInfo.Rows.Add(drAssesseeInfo)
                     End If
                 End If

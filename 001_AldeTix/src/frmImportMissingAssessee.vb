@@ -364,9 +364,6 @@ Public Class frmImportMissingAssessee
                     drAssessee("TaxPayerPassword") = IIf(IsDBNull(tblAssesseeOld.Rows(lngCnt)("TRACESTaxPayerPassword")), "", tblAssesseeOld.Rows(lngCnt)("TRACESTaxPayerPassword")).ToString.Trim
                 End If
 
-                ' Any error here or in later clients goes to L5, which shows a message, and the
-                ' collected rows are not saved.
-                On Error GoTo L5
                 tblAssesseeNew.Rows.Add(drAssessee)
 
             End If

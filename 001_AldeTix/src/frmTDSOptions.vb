@@ -191,11 +191,7 @@ L1:
         Dim tmpRow As DataRow
         Sql = "Select * From TDS_Option"
         tmpTable = GetTable(Sql)
-        If tmpTable.Rows.Count = 0 Then
-            tmpRow = tmpTable.NewRow()
-        Else
-            tmpRow = tmpTable.NewRow()
-        End If
+        tmpRow = tmpTable.NewRow()
         tmpRow.Item("LoadAssesseeList") = Val(IIf(ChkdonotLoadAssessee.Checked = True, 1, 0))
         tmpRow.Item("DoNotUseJarFile") = Val(IIf(chkDoNotUseJarFile.Checked = True, 1, 0))
         tmpRow.Item("PrintFileNo") = Val(IIf(chkPrintFileNo.Checked = True, 1, 0))
@@ -216,7 +212,7 @@ L1:
         RunSql(Sql)
         Sql = "Select * From TDS_Option"
         tmpTable.Rows.Clear()
-        If tmpTable.Rows.Count = 0 Then tmpTable.Rows.Add(tmpRow)
+        tmpTable.Rows.Add(tmpRow)
         UpdateDataSet(Sql, tmpTable)
         MsgBox("Saved Successfully", vbInformation)
         If chkDoNotUseJarFile.Checked Then
