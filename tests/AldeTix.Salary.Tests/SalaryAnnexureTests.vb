@@ -121,18 +121,9 @@ Public Class SalaryAnnexureTests
         Sql("Delete From " & Table & " Where AssesseeNo=" & no)
         Sql("Delete From TDS_TDSOtherSalDetailsComputation Where AssesseeNo=" & no)
         Ui.Messages.Clear()
+        Dim f = SalaryReturns.Annexure("EMPLOYEE SIX", "AAAPE6789E", 1000000)
         Ui.Run(Sub()
-                   Click(Ctl(Of Label)(DefaultForm("frmAssesseeIndex"), "lbl24Q4"))
-                   Ctl(Of Button)(Child("frm138_SalaryTDSComputation"), "btnSalaryAnnexure").PerformClick()
-                   Dim f = Child("frmAnnualSalaryComputationFY1819New")
-                   Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprEntry_Sheet1")
-                   sheet.Cells(0, 1).Value = "EMPLOYEE SIX"
-                   sheet.Cells(1, 1).Value = "G-Other"
-                   sheet.Cells(2, 1).Value = "AAAPE6789E"
-                   sheet.Cells(4, 1).Value = "01/04/2026"
-                   sheet.Cells(5, 1).Value = "31/03/2027"
-                   sheet.Cells(6, 1).Value = 1000000
-                   sheet.Cells(8, 3).Value = 20000
+                   Field(Of FarPoint.Win.Spread.SheetView)(f, "sprEntry_Sheet1").Cells(8, 3).Value = 20000
                    Ctl(Of Button)(f, "btnF5").PerformClick()
                    Ctl(Of Button)(f, "btnF8").PerformClick()
                    Dim inv = DefaultForm("frmInvestmentDetails")
