@@ -408,7 +408,7 @@ Partial Public Class frmETDSReport
             ' section sort by calendar and not as text.
             strSQL = "Select PAN, DeducteeName, FormNo, Quarter, ReturnType, SectionCode, PaymentDate,TotalPaymentMade,TotalTDSDeducted  From TDS_TDSSummary Where AssesseeNo =" & lblAssesseeNo.Text & " Order By PAN, DeducteeName, FormNo, Quarter, ReturnType, SectionCode,Convert(smalldatetime,PaymentDate,103) "
         Else
-            strSQL = "Select PAN, DeducteeName, FormNo, Quarter, ReturnType, SectionCode, PaymentDate,TotalPaymentMade,TotalTDSDeducted  From TDS_TDSSummary Where AssesseeNo =" & lblAssesseeNo.Text & " Order By PAN, DeducteeName, FormNo, Quarter, ReturnType, SectionCode,str_to_date('PaymentDate','%d/%m/%YYYY') "
+            strSQL = "Select PAN, DeducteeName, FormNo, Quarter, ReturnType, SectionCode, PaymentDate,TotalPaymentMade,TotalTDSDeducted  From TDS_TDSSummary Where AssesseeNo =" & lblAssesseeNo.Text & " Order By PAN, DeducteeName, FormNo, Quarter, ReturnType, SectionCode,str_to_date(PaymentDate,'%d/%m/%Y') "
         End If
 
         ' The running totals are Double, despite the lng prefix, so amounts with decimals add up
