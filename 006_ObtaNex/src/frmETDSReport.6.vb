@@ -566,7 +566,7 @@ Partial Public Class frmETDSReport
         Else
             SqlString = "Select PAN, DeducteeName, FormNo, Quarter, ReturnType, SectionCode,PaymentDate, TotalPaymentMade,TotalTDSDeducted  " &
                         "From TDS_TDSSummary Where AssesseeNo =" & lblAssesseeNo.Text &
-                    " Order By SectionCode,FormNo,Quarter, ReturnType,str_to_date('PaymentDate','%d/%m/%YYYY'),PAN, DeducteeName"
+                    " Order By SectionCode,FormNo,Quarter, ReturnType,str_to_date(PaymentDate,'%d/%m/%Y'),PAN, DeducteeName"
         End If
         ' These two hold the sums for one section at a time and are reset before each total.
         Dim SecPayment, SecTDS As Double
