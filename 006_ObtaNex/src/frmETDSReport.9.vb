@@ -134,14 +134,12 @@ Partial Public Class frmETDSReport
             If sprStatus_Sheet1.Cells(2, 5).Value = True Then
                 TDSSumTable = "TDS_NonSalaryTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
-                    ' Unlike the other Form 26Q blocks in this part, this one selects nine values
-                    ' with no RateOfTDS and leaves Quarter out of the column list. The positional
-                    ' mapping still sends ChallanNo to ReturnType, the challan date to FormNo and
-                    ' the branch code to BSRCode. Rows from this block show an empty Rate of TDS
-                    ' column.
-                    Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,ReturnType,FormNo,BSRCode) " &
+                    ' Like the other Form 26Q blocks in this part, this one selects ten values,
+                    ' with RateOfTDS landing in Quarter. The positional mapping sends ChallanNo
+                    ' to ReturnType, the challan date to FormNo and the branch code to BSRCode.
+                    Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS," &
-                            "deductee.AmountOfPayment,deductee.TotalTaxDeducted,challan.ChallanDDOSNo as ChallanNo," &
+                            "deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanDDOSNo as ChallanNo," &
                             "challan.DateOfChallan,challan.BankBranchCodeReceiptNo as BankBranchCode" &
                             " from (" & str26QColumns & " From [" & TDSSumTable & "] Where Quarter='Q4') As deductee" &
                             " inner join " & strChallanTable & " as challan" &
@@ -207,11 +205,11 @@ Partial Public Class frmETDSReport
             If sprStatus_Sheet1.Cells(3, 5).Value = True Then
                 TDSSumTable = "TDS_NonSalaryTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
-                    ' This has the same nine-value shape as the Q4 Original block, so revised Q4
-                    ' rows also carry no rate.
-                    Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,ReturnType,FormNo,BSRCode) " &
+                    ' This has the same ten-value shape as the Q4 Original block, so revised Q4
+                    ' rows also carry the rate.
+                    Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS," &
-                            "deductee.AmountOfPayment,deductee.TotalTaxDeducted,challan.ChallanDDOSNo as ChallanNo," &
+                            "deductee.AmountOfPayment,deductee.TotalTaxDeducted,deductee.RateOfTDS,challan.ChallanDDOSNo as ChallanNo," &
                             "challan.DateOfChallan,challan.BankBranchCodeReceiptNo as BankBranchCode" &
                             " from (" & str26QColumns & " From [" & TDSSumTable & "] Where Quarter='Q4') As deductee" &
                             " inner join " & strChallanTable & " as challan" &
@@ -686,7 +684,7 @@ Partial Public Class frmETDSReport
             If sprStatus_Sheet1.Cells(2, 5).Value = True Then
                 TDSSumTable = "TDS_NonSalaryTDSTransaction_" & FY
                 If CheckTableExist(TDSSumTable) = True Then
-                    ' Unlike the bracketed Q4 block, this one keeps RateOfTDS and the Quarter
+                    ' Like the bracketed Q4 block, this one keeps RateOfTDS and the Quarter
                     ' column, so these rows do show a rate.
                     Query = "Insert INTO TDS_TDSSummary (PAN,DeducteeName,SectionCode,PaymentDate,TotalPaymentMade,TotalTDSDeducted,Quarter,ReturnType,FormNo,BSRCode) " &
                             " select deductee.DudecteePAN as PAN,deductee.DudecteeName as deducteeName,deductee.SectionCode,deductee.DateOfTDS," &
@@ -1206,12 +1204,6 @@ Partial Public Class frmETDSReport
             sprSectionWiseReport_Sheet1.DataSource = table
             sprSectionWiseReport_Sheet1.DataAutoSizeColumns = False
 
-            ' Only columns 3 and above are sized to content. Columns 0 to 2 get fixed widths on
-            ' the next lines, and those widths override any measured ones.
-            For i = 3 To sprSectionWiseReport_Sheet1.Columns.Count - 1
-                sprSectionWiseReport_Sheet1.Columns(i).Width = sprSectionWiseReport_Sheet1.Columns(i).GetPreferredWidth
-            Next
-
             sprSectionWiseReport_Sheet1.Columns(0).Width = 90
             sprSectionWiseReport_Sheet1.Columns(1).Width = 200
             sprSectionWiseReport_Sheet1.Columns(2).Width = 270
@@ -1226,6 +1218,12 @@ Partial Public Class frmETDSReport
             sprSectionWiseReport_Sheet1.BindDataColumn(8, "ReturnType")
             sprSectionWiseReport_Sheet1.BindDataColumn(9, "FormNo")
             sprSectionWiseReport_Sheet1.BindDataColumn(10, "BSRCode")
+
+            ' Only columns 3 and above are sized to content, once bound. Columns 0 to 2 keep the
+            ' fixed widths set above.
+            For i = 3 To sprSectionWiseReport_Sheet1.Columns.Count - 1
+                sprSectionWiseReport_Sheet1.Columns(i).Width = sprSectionWiseReport_Sheet1.Columns(i).GetPreferredWidth
+            Next
 
             ' One wrapping, multi-line text type is shared by PAN, name and BSR code, so long
             ' values wrap inside the fixed widths instead of being cut off.
