@@ -67,7 +67,7 @@ Partial Public Class frmETDSReport
         ' NonEmptyRowCount covers only rows that hold data, so trailing empty rows are never
         ' looked up.
         For i = 0 To sprAssesseeReport_Sheet1.NonEmptyRowCount - 1
-            lngAssesseeNo = CLng(Val(sprAssesseeReport_Sheet1.Cells(i, 32).Value))
+            lngAssesseeNo = CLng(Val(sprAssesseeReport_Sheet1.Cells(i, 33).Value))
             ' The filter is built from a Long, so it never needs quoting. When nothing matches,
             ' the cell stays blank. When several rows match, only the first PRName is used.
             If rsAssesseeInfo.Select("AssesseeNo =" & lngAssesseeNo.ToString).Length > 0 Then
