@@ -561,6 +561,7 @@ L1:
             If Not frmAssesseeIndex.txtArea.Text = "" Then
                 Me.txtAddress3.Text = txtAddress3.Text & ", " & frmAssesseeIndex.txtArea.Text
             End If
+            If txtAddress3.Text <> "" Then Me.txtAddress3.Text = txtAddress3.Text & ", "
             Me.txtAddress3.Text = txtAddress3.Text & frmAssesseeIndex.txtCity.Text & "," & frmAssesseeIndex.txtDistrict.Text & ", " & frmAssesseeIndex.mskPIN.Text
 
             Me.txtFooterAddress1.Text = frmAssesseeIndex.txtOfficeName.Text
@@ -569,12 +570,13 @@ L1:
             If Not frmAssesseeIndex.txtArea.Text = "" Then
                 Me.txtFooterAddress3.Text = txtFooterAddress3.Text & ", " & frmAssesseeIndex.txtArea.Text
             End If
+            If txtFooterAddress3.Text <> "" Then Me.txtFooterAddress3.Text = txtFooterAddress3.Text & ", "
             Me.txtFooterAddress3.Text = txtFooterAddress3.Text & frmAssesseeIndex.txtCity.Text & "," & frmAssesseeIndex.txtDistrict.Text & ", " & frmAssesseeIndex.mskPIN.Text
 
         Else
 
             Me.txtFooterAddress1.Text = frmAssesseeIndex.txtFlat.Text & ", " & frmAssesseeIndex.txtPremises.Text
-            Me.txtFooterAddress2.Text = frmAssesseeIndex.txtRoad.Text & ", " & frmAssesseeIndex.txtRoad.Text
+            Me.txtFooterAddress2.Text = frmAssesseeIndex.txtRoad.Text
             If Not frmAssesseeIndex.txtArea.Text = "" Then
                 Me.txtFooterAddress2.Text = txtFooterAddress2.Text & ", " & frmAssesseeIndex.txtArea.Text
             End If
