@@ -8,6 +8,7 @@ Public Class frmForm10CCC
     ''' is True.
     ''' </summary>
     Dim blnMarginChange As Boolean
+    Dim blnSaveFailed As Boolean
 
     ''' <summary>
     ''' On Error Resume Next means a failing field assignment is skipped and the remaining fields
@@ -109,6 +110,7 @@ L1:
         Dim dtr As DataRow
         Dim blnUpdate As Boolean = False
 
+        blnSaveFailed = False
         checkForm10CCCTable()
 
         ' Deleting the assessee/year row first turns the save into a replace, so only one row is
@@ -134,7 +136,7 @@ L1:
         dtr.Item("DeductionAmt") = Val(txtDeductionAmt.Text)
         dtr.Item("CurrDate") = txtCurrentDate.Text
         dtr.Item("CAName") = cboCAName.Text
-        dtr.Item("CAName") = txtCAName.Text
+        If cboCAName.Text.Trim = "" Then dtr.Item("CAName") = txtCAName.Text
         dtr.Item("AnnexureName") = txtAnnexureName.Text
         dtr.Item("AnnexureAY") = txtAnnexureAY.Text
         dtr.Item("BussPY") = txtBussPY.Text
@@ -146,12 +148,13 @@ L1:
         dtr.Item("Remark") = txtRemark.Text
 
         dtb1.Rows.Add(dtr)
-        UpdateDataSet(strSql, dtb1)
+        If Not UpdateDataSet(strSql, dtb1) Then blnSaveFailed = True
 L0:
         Exit Sub
 L1:
-        ' A failure in the delete, select or update ends up here after the message, so the caller
-        ' does not see the error.
+        ' An error raised in this routine ends up here (UpdateDataSet reports its own and returns
+        ' False). Either way blnSaveFailed tells the caller that the save did not complete.
+        blnSaveFailed = True
         MsgBox("Error at frmForm10CCC : SaveForm10CCC " & vbCrLf & Err.Description, MsgBoxStyle.Information)
         Resume L0
     End Sub
@@ -317,7 +320,7 @@ L1:
         btnSave.Enabled = False
         SaveForm10CCC()
         btnSave.Enabled = True
-        MsgBox("Data Saved Successfully", MsgBoxStyle.OkOnly)
+        If Not blnSaveFailed Then MsgBox("Data Saved Successfully", MsgBoxStyle.OkOnly)
     End Sub
 
     Private Sub btnPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreview.Click
