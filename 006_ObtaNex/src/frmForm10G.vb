@@ -10,6 +10,7 @@ Public Class frmForm10G
     ''' margins are persisted on preview or print.
     ''' </summary>
     Private blnMarginChange As Boolean
+    Private blnSaveFailed As Boolean
     ''' <summary>
     ''' Copies every answer on screen into the like-named text objects of ReportToView. ReportToView
     ''' must already be loaded.
@@ -124,10 +125,11 @@ L1:         MsgBox("Error at frmForm10G: checkForm10GTable " & vbCrLf & Err.Desc
     End Sub
     ''' <summary>
     ''' Stores the screen as the single row for the current AssesseeNo and FY. Errors are shown and
-    ''' swallowed, so callers cannot tell whether the save succeeded.
+    ''' swallowed, and blnSaveFailed is set so callers can tell the save did not succeed.
     ''' </summary>
     Private Sub SaveForm10G()
         On Error GoTo L1
+        blnSaveFailed = False
         Dim SqlStr As String
         Dim tblForm10G As DataTable
         Dim drForm10G As DataRow
@@ -189,9 +191,10 @@ L1:         MsgBox("Error at frmForm10G: checkForm10GTable " & vbCrLf & Err.Desc
         drForm10G("AckPlace") = txtAckPlace.Text
 
         tblForm10G.Rows.Add(drForm10G)
-        Call UpdateDataSet(SqlStr, tblForm10G)
+        If Not UpdateDataSet(SqlStr, tblForm10G) Then blnSaveFailed = True
 L0:        Exit Sub
-L1:        MsgBox("Error at frmForm10G : SaveForm10G " & vbCrLf & Err.Description, MsgBoxStyle.Information)
+L1:        blnSaveFailed = True
+        MsgBox("Error at frmForm10G : SaveForm10G " & vbCrLf & Err.Description, MsgBoxStyle.Information)
         Resume L0
     End Sub
     ''' <summary>
@@ -327,7 +330,7 @@ L1:
         btnSave.Enabled = False
         Call SaveForm10G()
         btnSave.Enabled = True
-        MsgBox("Data Saved Successfully")
+        If Not blnSaveFailed Then MsgBox("Data Saved Successfully")
     End Sub
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
