@@ -6,6 +6,7 @@ Imports CrystalDecisions.CrystalReports.Engine
 Public Class frmForm10I
     Dim blnFldLenError As Boolean
     Dim blnMarginCHange As Boolean
+    Dim blnSaveFailed As Boolean
     ''' <summary>
     ''' Copies each entry into the report object of the same name in Form10I.rpt. The names are the
     ''' report's own; the disease field is "txtDisease" there, not "txtDiseases". With Resume Next,
@@ -110,7 +111,8 @@ Line2:
     ''' entries.
     ''' </summary>
     Private Sub SaveForm10I()
-        On Error Resume Next
+        On Error GoTo Line2
+        blnSaveFailed = False
         Dim strSQL As String
         Dim tblForm10ISave As New DataTable
         Dim drwForm10ISave As DataRow
@@ -151,11 +153,12 @@ Line2:
         drwForm10ISave.Item("PlaceVerify2") = txtPlaceVerify2.Text
         drwForm10ISave.Item("DateVerify2") = mskDate2.Text
         tblForm10ISave.Rows.Add(drwForm10ISave)
-        UpdateDataSet(strSQL, tblForm10ISave)
+        If Not UpdateDataSet(strSQL, tblForm10ISave) Then blnSaveFailed = True
 
 Line1:
         Exit Sub
 Line2:
+        blnSaveFailed = True
         MsgBox("Error at frmForm10I : SaveForm10I " & vbCrLf & Err.Description, MsgBoxStyle.Information)
         Resume Line1
     End Sub
@@ -235,8 +238,9 @@ Line2:
             txtAddress.Text = txtAddress.Text & frmAssesseeIndex.txtArea.Text
         End If
 
-        ' A comma is added before the city only when some earlier part was written.
-        If txtAddress.Text <> "" Then
+        ' A comma is added before the city only when some earlier part was written and the text
+        ' does not already end with one.
+        If txtAddress.Text <> "" AndAlso Not txtAddress.Text.EndsWith(", ") Then
             txtAddress.Text = txtAddress.Text & ", "
         End If
 
@@ -288,7 +292,7 @@ Line2:
         btnSave.Enabled = False
         Call SaveForm10I()
         btnSave.Enabled = True
-        MsgBox("Data Saved Successfully")
+        If blnSaveFailed = False Then MsgBox("Data Saved Successfully")
     End Sub
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         Me.Close()
