@@ -11,6 +11,10 @@ Public Class frmForm11AFirmRegisteration
     ''' Set by edits to the margin boxes; tells Preview and Print to store the new margins.
     ''' </summary>
     Dim blnMarginChange As Boolean
+    ''' <summary>
+    ''' Set by a save routine when it reports an error, so that Save does not claim success.
+    ''' </summary>
+    Dim blnSaveFailed As Boolean
 
     Private Sub frmForm11AFirmRegisteration_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Any error stops the rest of Load, so later steps such as loading the margins and
@@ -203,12 +207,15 @@ AddError:
     End Sub
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
-        ' Each save handles and reports its own errors. This message appears even if one of them
+        ' Each save handles and reports its own errors. This message appears only if none of them
         ' failed.
+        blnSaveFailed = False
         SaveForm11A()
         SaveForm11ATable1()
         SaveForm11ATable2()
-        MsgBox("Data Saved Successfully")
+        If Not blnSaveFailed Then
+            MsgBox("Data Saved Successfully")
+        End If
     End Sub
 
 #Region "Form11A Firm Registeration Table 1"
@@ -258,12 +265,13 @@ AddError:
             End If
         Next
 
-        UpdateDataSet(strSql, dt1)
+        If Not UpdateDataSet(strSql, dt1) Then blnSaveFailed = True
         ' Reloading after the update brings back the IDs given to newly inserted rows. A second
         ' Save then updates those rows instead of inserting them again.
         LoadForm11ATable1()
         Exit Sub
 AddError:
+        blnSaveFailed = True
         MsgBox("Error at frmForm11AFirmRegisteration : SaveForm11ATable1 " & vbCrLf & Err.Description, vbInformation)
     End Sub
     Private Sub LoadForm11ATable1()
@@ -369,10 +377,11 @@ AddError:
             End If
         Next
 
-        UpdateDataSet(strSql, dt1)
+        If Not UpdateDataSet(strSql, dt1) Then blnSaveFailed = True
         LoadForm11ATable2()
         Exit Sub
 AddError:
+        blnSaveFailed = True
         MsgBox("Error at frmForm11AFirmRegisteration : SaveForm11ATable2 " & vbCrLf & Err.Description, vbInformation)
     End Sub
     Private Sub LoadForm11ATable2()
@@ -465,9 +474,10 @@ AddError:
             dt.Rows.Add(dtRow)
         End If
 
-        UpdateDataSet(strSql, dt)
+        If Not UpdateDataSet(strSql, dt) Then blnSaveFailed = True
         Exit Sub
 AddError:
+        blnSaveFailed = True
         MsgBox("Error at frmForm11AFirmRegisteration : SaveForm11A " & vbCrLf & Err.Description, vbInformation)
     End Sub
     Private Sub LoadForm11A()
