@@ -474,7 +474,7 @@ Partial Class frmForm12BB
         Me.sprEmployee_Sheet1.Columns.Get(39).Width = 151.0!
         Me.sprEmployee_Sheet1.Columns.Get(40).AllowAutoFilter = True
         ComboBoxCellType5.ButtonAlign = FarPoint.Win.ButtonAlign.Right
-        ComboBoxCellType5.Items = New String() {"Fianancial Institutions", "Employers", "Others"}
+        ComboBoxCellType5.Items = New String() {"Financial Institutions", "Employers", "Others"}
         ComboBoxCellType5.ListWidth = 0
         Me.sprEmployee_Sheet1.Columns.Get(40).CellType = ComboBoxCellType5
         Me.sprEmployee_Sheet1.Columns.Get(40).Label = "Category"
