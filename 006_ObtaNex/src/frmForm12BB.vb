@@ -241,12 +241,12 @@ L1:
             dRow.Item("SonOrDaughterOf") = sprEmployee_Sheet1.Cells(lnRow, 46).Text
             dRow.Item("Designation") = sprEmployee_Sheet1.Cells(lnRow, 47).Text
             dRow.Item("City") = sprEmployee_Sheet1.Cells(lnRow, 48).Text
-            ' A value that IsDate rejects is written as an empty string; a valid one is written as
+            ' A value that IsDate rejects is written as NULL; a valid one is written as
             ' dd/MM/yyyy text.
             If IsDate(sprEmployee_Sheet1.Cells(lnRow, 49).Value) Then
                 dRow.Item("DateOfDeclaration") = CDate(sprEmployee_Sheet1.Cells(lnRow, 49).Value).ToString("dd/MM/yyyy")
             Else
-                dRow.Item("DateOfDeclaration") = ""
+                dRow.Item("DateOfDeclaration") = DBNull.Value
             End If
             ' Only new rows need adding; an updated row is already in dt from the ID query.
             If lnID = 0 Then
@@ -255,6 +255,7 @@ L1:
             Call UpdateDataSet(strSql, dt)
             dt.AcceptChanges()
         Next
+        Call LoadForm12BBDetails()
         MsgBox("Records Saved Successfully")
 L0:
         Exit Sub
@@ -395,7 +396,7 @@ L1:
             If IsDate(sprImport.Sheets(0).Cells(lnRow, 46).Value) Then
                 dRow.Item("DateOfDeclaration") = CDate(sprImport.Sheets(0).Cells(lnRow, 46).Value).ToString("dd/MM/yyyy")
             Else
-                dRow.Item("DateOfDeclaration") = ""
+                dRow.Item("DateOfDeclaration") = DBNull.Value
             End If
 
             dt.Rows.Add(dRow)
