@@ -188,7 +188,7 @@ Partial Public Class frmForm13
                 txtAddress.Text = txtAddress.Text & ", " & frmAssesseeIndex.txtArea.Text
             End If
         End If
-        If frmAssesseeIndex.mskPIN.Text <> "" Or frmAssesseeIndex.mskPIN.Text <> "______" Then
+        If frmAssesseeIndex.mskPIN.Text <> "" And frmAssesseeIndex.mskPIN.Text <> "______" Then
             If txtAddress.Text = "" Then
                 txtAddress.Text = frmAssesseeIndex.txtCity.Text & "," & frmAssesseeIndex.txtDistrict.Text & ", " & _
                                  "Pin-" & frmAssesseeIndex.mskPIN.Text
@@ -226,7 +226,7 @@ Partial Public Class frmForm13
                 txtSellerAddress.Text = txtSellerAddress.Text & ", " & frmAssesseeIndex.txtArea.Text
             End If
         End If
-        If frmAssesseeIndex.mskPIN.Text <> "" Or frmAssesseeIndex.mskPIN.Text <> "______" Then
+        If frmAssesseeIndex.mskPIN.Text <> "" And frmAssesseeIndex.mskPIN.Text <> "______" Then
             If txtSellerAddress.Text = "" Then
                 txtSellerAddress.Text = frmAssesseeIndex.txtCity.Text & "," & frmAssesseeIndex.txtDistrict.Text & ", " & _
                                  "Pin-" & frmAssesseeIndex.mskPIN.Text
@@ -268,7 +268,7 @@ Partial Public Class frmForm13
             End If
         End If
 
-        If frmAssesseeIndex.mskPIN.Text <> "" Or frmAssesseeIndex.mskPIN.Text <> "______" Then
+        If frmAssesseeIndex.mskPIN.Text <> "" And frmAssesseeIndex.mskPIN.Text <> "______" Then
             If txtAddress2.Text = "" Then
                 txtAddress2.Text = frmAssesseeIndex.txtCity.Text & "," & frmAssesseeIndex.txtDistrict.Text & ", " & _
                                    "Pin-" & frmAssesseeIndex.mskPIN.Text
