@@ -145,9 +145,9 @@ err_LoadForm13:
         Dim dt As New DataTable
 
         With sprPointV_Sheet1
-            ' Clearing starts at row 1 and column 1, so row 0 and column 0 keep their contents.
-            ' The loop below still writes row 0 from the first record.
-            .ClearRange(1, 1, .RowCount, .ColumnCount, True)
+            ' Clearing starts at row 0 and column 1, so no earlier entries remain and the section
+            ' names the designer puts in column 0 stay. The loop below writes from row 0.
+            .ClearRange(0, 1, .RowCount, .ColumnCount - 1, True)
         End With
 
         sqlText = "Select * From TDS_Form13SprVDetails Where " & _
