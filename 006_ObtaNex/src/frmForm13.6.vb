@@ -603,13 +603,14 @@ L1: ''ErrorHandler
         ' Margins are entered in millimetres but Crystal Reports takes twips. One millimetre is
         ' 1440 / 25.4 ≈ 56.7 twips, so 10 mm becomes 567. Val turns blank or non-numeric text into
         ' 0, which means no left margin.
+        ObjMargin = ReportToView.PrintOptions.PageMargins
         ObjMargin.leftMargin = Val(txtLeft.Text) * 56.7
         ' This is the same millimetre-to-twip conversion, for the top margin. For example, 15 mm
         ' becomes about 850 twips.
         ObjMargin.topMargin = Val(txtTop.Text) * 56.7
 
         ' PageMargins is a structure, so ObjMargin needs no New. Only left and top are set above,
-        ' so the right and bottom margins go in as 0.
+        ' so the right and bottom margins keep the report's own values.
         ReportToView.PrintOptions.ApplyPageMargins(ObjMargin)
 
 
