@@ -423,7 +423,7 @@ L1:
         Dim blnSave As Boolean
         CheckDatabaseConnection()
 
-        checkForm13SprVDetailsTable()
+        checkForm13SprVIDetailsTable()
 
         str = "delete From TDS_Form13SprVIDetails Where AssesseeNo = " & CStr(Val(lblAssesseeNo.Text)) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
         RunSql(str)
@@ -463,7 +463,7 @@ L1:
         Dim blnSave As Boolean
         CheckDatabaseConnection()
 
-        checkForm13SprVDetailsTable()
+        checkForm13SprVIIDetailsTable()
 
         str = "delete From TDS_Form13SprVIIDetails Where AssesseeNo = " & CStr(Val(lblAssesseeNo.Text)) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
         RunSql(str)
