@@ -423,8 +423,13 @@ Partial Public Class frmForm15CANew
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         'check new function build
         Dim strPath As String = ""
+        Using dlg As New SaveFileDialog()
+            dlg.Filter = "XML files (*.xml)|*.xml"
+            If dlg.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
+            strPath = dlg.FileName
+        End Using
         'Create XmlTextwriter instance
-        Dim xwriter As New XmlTextWriter(strPath, New System.Text.UTF8Encoding(False))
+        Using xwriter As New XmlTextWriter(strPath, New System.Text.UTF8Encoding(False))
         'Assign Formatting
         xwriter.Formatting = Formatting.Indented
         'Start Document
@@ -462,6 +467,7 @@ Partial Public Class frmForm15CANew
         ' WriteEndDocument closes every element still open, innermost first, so both FORM15CA
         ' elements opened above get their end tags here without explicit WriteEndElement calls.
         xwriter.WriteEndDocument()
+        End Using
 
     End Sub
 End Class
