@@ -122,7 +122,7 @@ Partial Public Class frmForm15CBNew
         End If
         If cboBeneficiaryCountry.Text <> "" Then
             If PartA15CB = "" Then
-                PartA15CB = cboBeneficiaryCountry.Text.Split("-")(1)
+                PartA15CB = cboBeneficiaryCountry.Text.Split("-")(0)
             Else
                 PartA15CB = PartA15CB & ", " & cboBeneficiaryCountry.Text.Split("-")(0)
             End If
@@ -323,7 +323,7 @@ Partial Public Class frmForm15CBNew
         End If
         If cboAccountantCountry.Text <> "" Then
             If AccountantAddress = "" Then
-                AccountantAddress = cboAccountantCountry.Text.Split("-")(1)
+                AccountantAddress = cboAccountantCountry.Text.Split("-")(0)
             Else
                 AccountantAddress = AccountantAddress & ", " & cboAccountantCountry.Text.Split("-")(0)
             End If
