@@ -146,7 +146,7 @@ Partial Public Class frmForm15CBNew
         txtCAUserID.SelectAll()
     End Sub
 
-    Private Sub txtCAPAN_TextChanged(sender As Object, e As EventArgs) Handles txtCAPAN.TextChanged
+    Private Sub txtCAPAN_TextChanged(sender As Object, e As EventArgs) Handles txtCAPAN.Enter
         txtCAPAN.SelectAll()
     End Sub
 
