@@ -275,7 +275,6 @@ L1:     MsgBox("Error at frmForm15CBNew : LoadForm15CB " & vbCrLf & Err.Descript
 
         If ErrorFileName = "" Then
             MessageBox.Show(strErrDetails)
-            Shell("notepad.exe " & ErrorFileName, AppWinStyle.MaximizedFocus)
         Else
             FileClose(1)
         End If
@@ -297,7 +296,10 @@ L1:     MsgBox("Error at frmForm15CBNew : LoadForm15CB " & vbCrLf & Err.Descript
 
 L0:     Exit Sub
 L1:     MsgBox("Error at frmForm15CB - btnValidateXML " & vbCrLf & Err.Description, MsgBoxStyle.Information)
-        Resume L0
+        Resume L2
+L2:     On Error Resume Next
+        If Mreader IsNot Nothing Then Mreader.Close()
+        If ErrorFileName <> "" Then FileClose(1)
     End Sub
 
     Private Sub ValidationCallback(sender As Object, args As ValidationEventArgs)
