@@ -333,6 +333,7 @@ Partial Public Class frmForm15CBNew
         x.WriteEndElement() 'End FORM15CB
         x.WriteEndDocument()
         x.Close()
+        x = Nothing
 
         CheckXMLFileForValidation(1)
 
@@ -340,6 +341,10 @@ ExitPart:
         Exit Sub
 ErrPart:
         MsgBox("Error at frmForm15CB : btnGenerateXML_Click " & vbCrLf & Err.Description, MsgBoxStyle.Information)
+        If x IsNot Nothing Then
+            x.Close()
+            File.Delete(saveFile.FileName)
+        End If
         Resume ExitPart
     End Sub
 
