@@ -3,6 +3,9 @@ Imports System.Data.SqlClient
 Partial Public Class frmForm15CC
     Inherits System.Windows.Forms.Form
 
+    ' Set by the save handlers when a save step stops on an error.
+    Private blnSaveFailed As Boolean
+
     ''' <summary>
     ''' On opening, fills the deductor's name, PAN and address from the assessee record.
     ''' </summary>
@@ -133,11 +136,12 @@ Partial Public Class frmForm15CC
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
         ' Disabled so a second click cannot start another save while this one runs.
         btnSave.Enabled = False
+        blnSaveFailed = False
         SaveForm15CC()
         SaveForm15CCDetails()
 
         btnSave.Enabled = True
-        MsgBox("Data Saved Successfully")
+        If blnSaveFailed = False Then MsgBox("Data Saved Successfully")
     End Sub
 
     Public Sub SaveForm15CC()
@@ -188,11 +192,12 @@ Partial Public Class frmForm15CC
         DR.Item("Date") = txtDate.Text
 
         DT.Rows.Add(DR)
-        UpdateDataSet(strSql, DT)
+        If UpdateDataSet(strSql, DT) = False Then blnSaveFailed = True
 
 L0:
         Exit Sub
 L1:
+        blnSaveFailed = True
         MsgBox("Error at frmForm26QB : SaveForm26QB " & vbCrLf & Err.Description, vbInformation)
         Resume L0
 
@@ -249,11 +254,6 @@ L1:
         Call CheckDatabaseConnection()
         checkForm15CCDetailsTable()
 
-        ' Old remittance rows for the year and quarter are removed before the new ones are built.
-        ' If building a row fails, the handler is reached with those rows already deleted.
-        strSql = "Delete From TDS_Form15CCDetails Where AssesseeNo = " & lnAssesseeNo.ToString & " And FY ='" & lblFY.Text.Replace("'", "''") & "' And Quarter='" & cboQuarter.Text.Replace("'", "''") & "' "
-        RunSql(strSql)
-
         strSql = "Select * From TDS_Form15CCDetails Where AssesseeNo = " & lnAssesseeNo.ToString & " And FY ='" & lblFY.Text.Replace("'", "''") & "' And Quarter='" & cboQuarter.Text.Replace("'", "''") & "' "
 
 
@@ -286,10 +286,14 @@ L1:
             DT.Rows.Add(DR)
         Next
 
-        UpdateDataSet(strSql, DT)
+        ' Old remittance rows for the year and quarter are removed only after the new ones are
+        ' built. If building a row fails, the handler is reached with those rows still in place.
+        RunSql("Delete From TDS_Form15CCDetails Where AssesseeNo = " & lnAssesseeNo.ToString & " And FY ='" & lblFY.Text.Replace("'", "''") & "' And Quarter='" & cboQuarter.Text.Replace("'", "''") & "' ")
+        If UpdateDataSet(strSql, DT) = False Then blnSaveFailed = True
 L0:
         Exit Sub
 L1:
+        blnSaveFailed = True
         MsgBox("Error at frmForm26QD : SaveForm26QDDetails " & vbCrLf & Err.Description, vbInformation)
         Resume L0
     End Sub
