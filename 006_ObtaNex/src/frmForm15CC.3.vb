@@ -67,25 +67,24 @@ err_Renamed:
         SQLStatement = "Select * From TDS_Form15CC Where AssesseeNo = " & GalreRen_TDS.lnAssesseeNo.ToString() & " And FY = '" & lblFY.Text.Replace("'", "''") & "' And Quarter ='" & cboQuarter.Text.Replace("'", "''") & "'"
         TempTable = GetTable(SQLStatement)
         If TempTable.Rows.Count > 0 Then
-            ' Only the first matching row is used. None of these columns is checked for DBNull,
-            ' and this sub has no error handler, so a null column raises to the caller.
-            txtEmployerName.Text = TempTable.Rows(0).Item("dealerName")
-            txtPAN.Text = TempTable.Rows(0).Item("PAN")
-            txtflat.Text = TempTable.Rows(0).Item("Flat")
-            txtPremise.Text = TempTable.Rows(0).Item("Premise")
-            txtRoad.Text = TempTable.Rows(0).Item("Road")
-            txtArea.Text = TempTable.Rows(0).Item("Area")
-            txtCity.Text = TempTable.Rows(0).Item("Town")
-            cboState.Text = TempTable.Rows(0).Item("State")
-            cboCountry.Text = TempTable.Rows(0).Item("Country")
-            txtpin.Text = TempTable.Rows(0).Item("Pincode")
-            txtVerifiedName.Text = TempTable.Rows(0).Item("VName")
-            txtVerificationPAN.Text = TempTable.Rows(0).Item("VPAN")
-            txtFatherinfo.Text = TempTable.Rows(0).Item("VfaterInfo")
-            txtDeclarationName.Text = TempTable.Rows(0).Item("DName")
-            txtDesignation.Text = TempTable.Rows(0).Item("Designation")
-            txtPlace.Text = TempTable.Rows(0).Item("Place")
-            txtDate.Text = TempTable.Rows(0).Item("Date")
+            ' Only the first matching row is used. A DBNull column shows as an empty field.
+            txtEmployerName.Text = TempTable.Rows(0).Item("dealerName") & ""
+            txtPAN.Text = TempTable.Rows(0).Item("PAN") & ""
+            txtflat.Text = TempTable.Rows(0).Item("Flat") & ""
+            txtPremise.Text = TempTable.Rows(0).Item("Premise") & ""
+            txtRoad.Text = TempTable.Rows(0).Item("Road") & ""
+            txtArea.Text = TempTable.Rows(0).Item("Area") & ""
+            txtCity.Text = TempTable.Rows(0).Item("Town") & ""
+            cboState.Text = TempTable.Rows(0).Item("State") & ""
+            cboCountry.Text = TempTable.Rows(0).Item("Country") & ""
+            txtpin.Text = TempTable.Rows(0).Item("Pincode") & ""
+            txtVerifiedName.Text = TempTable.Rows(0).Item("VName") & ""
+            txtVerificationPAN.Text = TempTable.Rows(0).Item("VPAN") & ""
+            txtFatherinfo.Text = TempTable.Rows(0).Item("VfaterInfo") & ""
+            txtDeclarationName.Text = TempTable.Rows(0).Item("DName") & ""
+            txtDesignation.Text = TempTable.Rows(0).Item("Designation") & ""
+            txtPlace.Text = TempTable.Rows(0).Item("Place") & ""
+            txtDate.Text = TempTable.Rows(0).Item("Date") & ""
         End If
     End Sub
     Private Sub btnClose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnClose.Click
@@ -96,6 +95,7 @@ err_Renamed:
         On Error GoTo err_Renamed
 
         Dim aXMLFile As String = ""
+        Dim writer_Renamed As XmlTextWriter = Nothing
         Dim SaveFileDialog1 As New SaveFileDialog()
         Dim pversion As String
         pversion = Application.ProductVersion.ToString()
@@ -109,7 +109,7 @@ err_Renamed:
         Else
             Dim strFileName As String = SaveFileDialog1.FileName
             ' UTF8Encoding(False) writes the file without a byte order mark.
-            Dim writer_Renamed As New XmlTextWriter(SaveFileDialog1.FileName, New System.Text.UTF8Encoding(False))
+            writer_Renamed = New XmlTextWriter(SaveFileDialog1.FileName, New System.Text.UTF8Encoding(False))
 
             Dim state As String
             Dim lCountry As String
@@ -122,8 +122,8 @@ err_Renamed:
             lCountry = Split(cboCountry.Text, "-")(0)
             lYr = Split(lblFY.Text, "-")(0)
             ' Worked example: a label of "2023-24" gives FinancialYr "2023" and AssessmentYear
-            ' "2022".
-            AssYr = Val(lYr) - 1
+            ' "2024".
+            AssYr = Val(lYr) + 1
 
 
             aXMLFile = SaveFileDialog1.FileName
@@ -213,6 +213,7 @@ err_Renamed:
         Exit Sub
 
 err_Renamed:
+        If Not writer_Renamed Is Nothing Then writer_Renamed.Close()
         MsgBox("Error at FrmForm15GSupplement : GenerateRevisedXML: " & vbCrLf & Err.Description, MsgBoxStyle.Information)
         Exit Sub
         Resume Next
@@ -352,7 +353,7 @@ err_Renamed:
 
                                         Case "FinancialYr"
                                             ' The label is rebuilt from the start year, so "2023"
-                                            ' becomes "2023-2024", not a two-digit form.
+                                            ' becomes "2023-2024", the form of the year list.
                                             lblFY.Text = childnode.InnerText & "-" & (Val(childnode.InnerText) + 1).ToString
 
                                         Case "FilingType"
