@@ -37,7 +37,9 @@ Partial Public Class frmForm15CC
 
         ' The schema is loaded from the Schema\15CC folder under the startup path. Passing Nothing
         ' takes the target namespace from the xsd itself.
-        sc.Add(Nothing, New XmlTextReader(Application.StartupPath & "\Schema\15CC\Form15CC.xsd"))
+        Dim xsdReader As New XmlTextReader(Application.StartupPath & "\Schema\15CC\Form15CC.xsd")
+        sc.Add(Nothing, xsdReader)
+        xsdReader.Close()
         Mtreader = New XmlTextReader(obj.FileName)
         ' A file with a DOCTYPE raises an XmlException. It is caught by the err handler, not
         ' reported through the callback.
@@ -63,8 +65,9 @@ Partial Public Class frmForm15CC
         ' blnValid is tested.
         Mreader.Close()
         If ErrorFileName = "" Then
-            MessageBox.Show(strErrDetails)
-            Shell("notepad.exe " & ErrorFileName, AppWinStyle.MaximizedFocus)
+            If blnValid = False Then
+                MessageBox.Show(strErrDetails)
+            End If
         Else
             FileClose(1)
 
@@ -91,6 +94,10 @@ L0:
         Exit Sub
 err:
         MsgBox(Err.Number & " " & Err.Description, MsgBoxStyle.Exclamation, "frmForm15GSupplement - Error")
+        If Not xsdReader Is Nothing Then xsdReader.Close()
+        If Not Mreader Is Nothing Then Mreader.Close()
+        If Not Mtreader Is Nothing Then Mtreader.Close()
+        If ErrorFileName <> "" Then FileClose(1)
         Resume L0
     End Sub
 
@@ -235,7 +242,7 @@ err:
                 strErr = "Select whether PAN/TAN is mandatory from dropdown" & " in Remittance Details table at row no: " & CStr(row + 1) & " " & ""
                 WriteErrorFile(intErrRow, strErr)
                 intErrRow = intErrRow + 1
-            ElseIf sprChallan_Sheet1.Cells(row, 2).Text = "" Then
+            ElseIf sprChallan_Sheet1.Cells(row, 2).Text = "" AndAlso sprChallan_Sheet1.Cells(row, 1).Text = "Yes" Then
                 ' PAN/TAN is required only when column 1 reads exactly "Yes". The comparison is
                 ' case-sensitive.
                 If sprChallan_Sheet1.Cells(row, 1).Text = "Yes" Then
