@@ -18,9 +18,9 @@ Partial Public Class FrmForm15G
 
         ' save table
         If lblID.Text = "" Or lblID.Text = "-1" Then
-            ' With no saved declaration selected, income rows are matched by client, year and PAN;
-            ' this must select the same rows as the load query so the grid's IDs can be found.
-            strSQL = "Select * From TDS_Form15GIncome where AssesseeNo= " & lblAssesseeNo.Text & " And FY ='" & lblFY.Text & "' And PAN ='" & txtPAN.Text.Replace("'", "''") & "' Order By ID"
+            ' With no saved declaration selected, income rows are matched by client and year;
+            ' this covers every row the load query can return, so the grid's IDs can be found.
+            strSQL = "Select * From TDS_Form15GIncome where AssesseeNo= " & lblAssesseeNo.Text & " And FY ='" & lblFY.Text & "' Order By ID"
         Else
             strSQL = "Select * From TDS_Form15GIncome where ParentID= " & lblID.Text & " And FY ='" & lblFY.Text & "' Order By ID"
         End If
@@ -162,8 +162,8 @@ PROC_ERR:
         txtTelephone.Text = frmAssesseeIndex.txtPhone1.Text
         txtMobile.Text = frmAssesseeIndex.txtMobile1.Text
         txtAssessementyearD.Text = lblAY.Text
-        txtEndingYear.Text = frmAssesseeIndex.cboFY.Text
-        txtPreviousYear.Text = frmAssesseeIndex.cboFY.Text
+        txtEndingYear.Text = "31/03/" + lblFY.Text.Substring(5, 4)
+        txtPreviousYear.Text = "31/03/" + lblFY.Text.Substring(5, 4)
         txtAssessementYear2.Text = lblAY.Text
         txtPlace.Text = frmAssesseeIndex.txtCity.Text
         txtPAN.Text = frmAssesseeIndex.txtPAN.Text
@@ -290,8 +290,8 @@ PROC_ERR:
         tab15G.BackgroundImage = frmAssesseeIndex.btnImage.BackgroundImage
         tab15G.BackgroundImageLayout = ImageLayout.Stretch
 
-        ' The year is set to 31 March of the ending year. FillFromMaster runs later and overwrites
-        ' this box and txtPreviousYear with the year text.
+        ' The year is set to 31 March of the ending year. FillFromMaster runs later and sets
+        ' this box and txtPreviousYear to the same date.
         txtEndingYear.Text = "31/03/" + lblFY.Text.Substring(5, 4)
         txtAssessementyearD.Text = lblAY.Text
         txtPreviousYear.Text = "31/03/" + lblFY.Text.Substring(5, 4)
