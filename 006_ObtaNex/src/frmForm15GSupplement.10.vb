@@ -40,6 +40,7 @@ Partial Public Class frmForm15GSupplement
         lblFY.Text = ""
         cboReturnType.Text = ""
         txtTAN.Text = ""
+        txtAckNo.Text = ""
         sprBasicDetails_Sheet1.ClearRange(0, 0, sprBasicDetails_Sheet1.RowCount, sprBasicDetails_Sheet1.ColumnCount, True)
         sprIncomeDetails_Sheet1.ClearRange(0, 0, sprIncomeDetails_Sheet1.RowCount, sprIncomeDetails_Sheet1.ColumnCount, True)
 
@@ -64,7 +65,7 @@ Partial Public Class frmForm15GSupplement
             If sKey = "Form15GDtls" Then
                 If objXMLNode.HasChildNodes Then
                     For k = 0 To objXMLNode.ChildNodes.Count - 1
-                        objXMLChildNode = objXMLNode.ChildNodes(k)
+                        objXMLChildNode = TryCast(objXMLNode.ChildNodes(k), XmlElement)
 
                         If objXMLChildNode.Name.StartsWith("ns2:") Then sKey1 = objXMLChildNode.Name.Substring(4, objXMLChildNode.Name.Length - 4) Else sKey1 = objXMLChildNode.Name
 
@@ -101,7 +102,8 @@ Partial Public Class frmForm15GSupplement
                                                 If objXMLChildNode.ChildNodes(j).HasChildNodes Then
                                                     For l = 0 To objXMLChildNode.ChildNodes(j).ChildNodes.Count - 1
                                                         If objXMLChildNode.ChildNodes(j).ChildNodes(l) IsNot Nothing Then
-                                                            objXMLChildNode1 = objXMLChildNode.ChildNodes(j).ChildNodes(l)
+                                                            objXMLChildNode1 = TryCast(objXMLChildNode.ChildNodes(j).ChildNodes(l), XmlElement)
+                                                            If objXMLChildNode1 Is Nothing Then Continue For
                                                             If objXMLChildNode1.Name.StartsWith("ns2:") Then sKey2 = objXMLChildNode1.Name.Substring(4, objXMLChildNode1.Name.Length - 4) Else sKey2 = objXMLChildNode1.Name
                                                             If sKey2 = "Basicdtls" Then
                                                                 If objXMLChildNode1.HasChildNodes Then
@@ -272,7 +274,8 @@ Partial Public Class frmForm15GSupplement
                                                                     ' appended in file order and do not line up with row
                                                                     ' j of the basic grid.
                                                                     For n = 0 To objXMLChildNode1.ChildNodes.Count - 1
-                                                                        objXMLChildNode4 = objXMLChildNode1.ChildNodes(n)
+                                                                        objXMLChildNode4 = TryCast(objXMLChildNode1.ChildNodes(n), XmlElement)
+                                                                        If objXMLChildNode4 Is Nothing Then Continue For
 
                                                                         ' Same spare-row rule as the basic grid, keyed on
                                                                         ' the running income row counter.
