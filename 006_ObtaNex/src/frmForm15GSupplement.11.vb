@@ -38,7 +38,9 @@ Partial Public Class frmForm15GSupplement
         End If
 
         'Validate against a schema
-        xmlSchemaColl.Add(Nothing, New XmlTextReader(Application.StartupPath + "\Schema\15G\Form15G.xsd"))
+        Dim xsdReader As New XmlTextReader(Application.StartupPath + "\Schema\15G\Form15G.xsd")
+        xmlSchemaColl.Add(Nothing, xsdReader)
+        xsdReader.Close()
         Mtreader = New XmlTextReader(opfile.FileName)
         ' With no resolver, external DTDs and entities named in the XML file are not fetched while
         ' reading.
@@ -58,8 +60,10 @@ Partial Public Class frmForm15GSupplement
         Mreader.Close()
 
         If ErrorFileName = "" Then
-            MessageBox.Show(strErrDetails)
-            Shell("notepad.exe " + ErrorFileName, AppWinStyle.MaximizedFocus)
+            If blnValid = False Then
+                MessageBox.Show(strErrDetails)
+                Shell("notepad.exe " + ErrorFileName, AppWinStyle.MaximizedFocus)
+            End If
         Else
             ' The log is closed here so its contents are flushed before notepad opens it below.
             FileClose(1)
@@ -80,6 +84,9 @@ Partial Public Class frmForm15GSupplement
 Ext:
         Exit Sub
 ERR1:
+        If ErrorFileName <> "" Then FileClose(1)
+        If Mtreader IsNot Nothing Then Mtreader.Close()
+        If xsdReader IsNot Nothing Then xsdReader.Close()
         MsgBox(Err.Number & " " & Err.Description, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "frmForm15GSupplement - Error")
         Resume Ext
     End Sub
@@ -106,7 +113,9 @@ ERR1:
         End If
 
         'Validate against a schema
-        xmlSchemaColl.Add(Nothing, New XmlTextReader(Application.StartupPath + "\Schema\15G\Form15G.xsd"))
+        Dim xsdReader As New XmlTextReader(Application.StartupPath + "\Schema\15G\Form15G.xsd")
+        xmlSchemaColl.Add(Nothing, xsdReader)
+        xsdReader.Close()
         Mtreader = New XmlTextReader(strXMLFile)
         Mtreader.XmlResolver = Nothing
         Mreader = New XmlValidatingReader(Mtreader)
@@ -120,8 +129,10 @@ ERR1:
         Mreader.Close()
 
         If ErrorFileName = "" Then
-            MessageBox.Show(strErrDetails)
-            Shell("notepad.exe " + ErrorFileName, AppWinStyle.MaximizedFocus)
+            If blnValid = False Then
+                MessageBox.Show(strErrDetails)
+                Shell("notepad.exe " + ErrorFileName, AppWinStyle.MaximizedFocus)
+            End If
         Else
             FileClose(1)
         End If
@@ -142,6 +153,9 @@ ERR1:
 Ext:
         Exit Sub
 ERR1:
+        If ErrorFileName <> "" Then FileClose(1)
+        If Mtreader IsNot Nothing Then Mtreader.Close()
+        If xsdReader IsNot Nothing Then xsdReader.Close()
         MsgBox(Err.Number & " " & Err.Description, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "frmForm15GSupplement - ValidateXML")
         Resume Ext
     End Sub
@@ -410,6 +424,10 @@ Ext:
         Me.Cursor = Cursors.Default
         Exit Sub
 ERR1:
+        If Report.ReportToView IsNot Nothing Then
+            Report.ReportToView.Dispose()
+            Report.ReportToView = Nothing
+        End If
         MsgBox("Error at frmForm15GSupplement : btnExport15G " & vbNewLine & Err.Description, MsgBoxStyle.Information)
         Resume Ext
     End Sub
