@@ -52,7 +52,7 @@ Partial Public Class frmForm15GSupplement
             Report.SetCrText(Report.ReportToView, "txtCPreviousYear2", "31/03/" & CDbl(Strings.Left(sprBasicDetails_Sheet1.Cells.Item(intBasicRow, 10).Text, 4)) + 1)
         End If
         If sprBasicDetails_Sheet1.Cells.Item(intBasicRow, 10).Text = "" Then
-            Report.SetCrText(Report.ReportToView, "txtCAssessementYear", Strings.Left(lblFY.Text, 4) & "-" & Val(Strings.Right(lblFY.Text, 4)) + 1)
+            Report.SetCrText(Report.ReportToView, "txtCAssessementYear", Strings.Right(lblFY.Text, 4) & "-" & Val(Strings.Right(lblFY.Text, 4)) + 1)
             Report.SetCrText(Report.ReportToView, "txtCAssessementYear2", Strings.Right(lblFY.Text, 4) & "-" & Val(Strings.Right(lblFY.Text, 4)) + 1)
         Else
             ' The first four characters of column 10 plus one and plus two. For example, "2024-25"
@@ -280,6 +280,10 @@ L1:
         ' A fresh document is loaded every time. Populate15G sets only some fields per row, such
         ' as one of txtYes/txtNo and the income slots, so reusing the previous document would
         ' carry the last row's values over.
+        If Report.ReportToView IsNot Nothing Then
+            Report.ReportToView.Close()
+            Report.ReportToView.Dispose()
+        End If
         Report.ReportToView = Nothing
         Report.ReportToView = New CrystalDecisions.CrystalReports.Engine.ReportDocument
         Report.ReportToView.Load(Application.StartupPath & "\Reports\Form15GNew.rpt")
