@@ -21,7 +21,7 @@ Partial Public Class frmForm15GSupplement
         strFilename = openFileDialog1.FileName
         strRead = File.OpenText(openFileDialog1.FileName)
         If MsgBox("This will clear the Form 15G Basic Details Table and Fill from the File you are importing." & vbCrLf & _
-        "Do you want to continue?", vbInformation + vbYesNo, "TaxPro e-TDS") = vbNo Then Exit Sub
+        "Do you want to continue?", vbInformation + vbYesNo, "TaxPro e-TDS") = vbNo Then GoTo ExitProc
         Dim strTableName As String = "TDS_Form15GSupBasicDetail"
         CheckBasicDetilsTable()
         Dim n As Long = 0
@@ -62,8 +62,8 @@ Partial Public Class frmForm15GSupplement
                     ' Split on a non-empty line always returns at least one element, so this test
                     ' always passes.
                     If cntField > 0 Then
-                        ' A row with a blank serial is skipped and does not advance Sno.
-                        If StrField(1).Trim <> "" Then
+                        ' A row with a blank or missing serial is skipped and does not advance Sno.
+                        If cntField > 1 AndAlso StrField(1).Trim <> "" Then
                             drow1 = dtTable.NewRow
                             lblStatus.Text = "Importing Rec. No." & Sno.ToString
                             ' DoEvents lets the status label repaint during a long import. It also
@@ -83,7 +83,7 @@ Partial Public Class frmForm15GSupplement
                             ' becomes G000000000. A serial over nine digits keeps all its digits,
                             ' so the UIN gets longer.
                             drow1.Item("UIN") = "G" & Format(Val(StrField(1).Trim), "000000000") & Microsoft.VisualBasic.Left(lblFY.Text, 4) & Microsoft.VisualBasic.Right(lblFY.Text, 2) & txtTAN.Text
-                            drow1.Item("AssesseeName") = ReplaceSpecialCharacter(StrField(2).Trim)
+                            If cntField > 2 Then drow1.Item("AssesseeName") = ReplaceSpecialCharacter(StrField(2).Trim)
                             ' Each cntField test guards the index it reads. Trailing columns
                             ' missing from a short line leave their fields unset.
                             If cntField > 3 Then drow1.Item("PAN") = StrField(3).Trim
@@ -137,7 +137,7 @@ Partial Public Class frmForm15GSupplement
                             ' Same UIN rule as the record-type layout, but the serial is read from
                             ' column 0.
                             drow1.Item("UIN") = "G" & Format(Val(StrField(0).Trim), "000000000") & Microsoft.VisualBasic.Left(lblFY.Text, 4) & Microsoft.VisualBasic.Right(lblFY.Text, 2) & txtTAN.Text
-                            drow1.Item("AssesseeName") = ReplaceSpecialCharacter(StrField(1).Trim)
+                            If cntField > 1 Then drow1.Item("AssesseeName") = ReplaceSpecialCharacter(StrField(1).Trim)
                             ' Column positions here are one lower than in the record-type layout.
                             If cntField > 2 Then drow1.Item("PAN") = StrField(2).Trim
                             If cntField > 3 Then drow1.Item("PANStatus") = StrField(3).Trim
@@ -182,6 +182,7 @@ Partial Public Class frmForm15GSupplement
         lblStatus.Text = "15G Basic - Tab Delimited File Imported Successfully"
         LoadBasicDetails()
 ExitProc:
+        If strRead IsNot Nothing Then strRead.Close()
         Exit Sub
 ErrorHandler:
         MsgBox("frmForm15GSupplement - Import15GBasicDetailsTabDelimitedFile" & vbCrLf & Err.Description, vbInformation)
@@ -201,7 +202,7 @@ ErrorHandler:
         strFilename = openFileDialog1.FileName
         strRead = File.OpenText(openFileDialog1.FileName)
         If MsgBox("This will clear the Form 15G Income Details Table and Fill from the File you are importing." & vbCrLf & _
-        "Do you want to continue?", vbInformation + vbYesNo, "TaxPro e-TDS") = vbNo Then Exit Sub
+        "Do you want to continue?", vbInformation + vbYesNo, "TaxPro e-TDS") = vbNo Then GoTo ExitProc
         Dim strSql As String
         Dim strTableName As String = "TDS_Form15GSupIncomeDetail"
         CheckBasicDetilsTable()
@@ -282,6 +283,7 @@ ErrorHandler:
         lblStatus.Text = "15G Income Details Tab Delimited File Imported Successfully"
         LoadIncomeDetails()
 ExitProc:
+        If strRead IsNot Nothing Then strRead.Close()
         Exit Sub
 ErrorHandler:
         MsgBox("frmForm15GSupplement - Import15GIncomeDetailsTabDelimitedFile" & vbCrLf & Err.Description, vbInformation)
