@@ -180,6 +180,8 @@ err_Renamed:
             strsql = "SELECT Table_name from information_schema.tables  Where table_schema = '" & Replace(strMySQLDBname, "'", "''") & "' AND TABLE_NAME = 'TDS_Form15GSupBasicDetail'"
             ' A non-empty result means the table exists in the current MySQL database.
             If (Connect.Getsqlvalue(strsql, Nothing).ToString <> "") Then
+                strsql = "Alter Table TDS_Form15GSupBasicDetail Add COLUMN RecordType nvarchar(20) NULL"
+                Connect.RunSqlResumeNext(strsql)
                 strsql = "Alter Table TDS_Form15GSupBasicDetail Add COLUMN PANSubStatus nvarchar(100) NULL"
                 Connect.RunSqlResumeNext(strsql)
                 strsql = "Alter Table TDS_Form15GSupBasicDetail Add COLUMN Aadhar nvarchar(100) NULL"
