@@ -158,11 +158,11 @@ Err1:
                     sprIncomeDetails_Sheet1.Rows(intRow).Height = intHeight
 
                     Dim strUIN As String = sprIncomeDetails_Sheet1.Cells(intRow, 1).Text.Trim
-                    ' If no saved basic row has this UIN, indexing the empty result raises an
-                    ' error. The rest of the load then stops through Err1, and the remaining rows
-                    ' get no name.
-                    drFind = dtTemp1.Select("UIN='" & Trim(strUIN) & "'")(0)
-                    sprIncomeDetails_Sheet1.Cells(intRow, 2).Text = drFind("AssesseeName").ToString
+                    ' If no saved basic row has this UIN, column 2 stays empty for that row.
+                    If dtTemp1.Select("UIN='" & Trim(strUIN) & "'").Length > 0 Then
+                        drFind = dtTemp1.Select("UIN='" & Trim(strUIN) & "'")(0)
+                        sprIncomeDetails_Sheet1.Cells(intRow, 2).Text = drFind("AssesseeName").ToString
+                    End If
 
                 Next
             Else
@@ -295,7 +295,8 @@ Err1:
 
         ' When a name is picked, the PAN comes from the first dtPAn row with that DName, and
         ' column 5 is cleared if there is none. cboPANList then selects the source of the other
-        ' fields: index 1 uses the assessee list and index 0 the deductee list.
+        ' fields: index 1 uses the assessee list, index 0 the deductee list and index 2 the
+        ' previous quarter's statement.
         If e.Column = 4 Then
             If cboPANList.Text <> "" Then
                 If dtPAn.Rows.Count > 0 Then
@@ -347,7 +348,8 @@ Err1:
                         sprBasicDetails_Sheet1.Cells(e.Row, 16).Text = drDeductee("Pin").ToString
                         sprBasicDetails_Sheet1.Cells(e.Row, 19).Text = "India-91"
                     End If
-                    If cboPANList.SelectedIndex = 2 Then
+                End If
+                If cboPANList.SelectedIndex = 2 Then
                         If dtPrevQuarter.Select("AssesseeName='" & Replace(sprBasicDetails_Sheet1.Cells(e.Row, 4).Text, "'", "''") & "'").Length > 0 Then
                             drPrevQuarter = dtPrevQuarter.Select("AssesseeName='" & Replace(sprBasicDetails_Sheet1.Cells(e.Row, 4).Text, "'", "''") & "'")(0)
                             sprBasicDetails_Sheet1.Cells(e.Row, 6).Text = drPrevQuarter("PANStatus").ToString
@@ -365,7 +367,6 @@ Err1:
                             sprBasicDetails_Sheet1.Cells(e.Row, 22).Text = drPrevQuarter("Phone").ToString
                             sprBasicDetails_Sheet1.Cells(e.Row, 23).Text = drPrevQuarter("MobileNo").ToString
                         End If
-                    End If
                 End If
             End If
             ' Focus moves on to the PAN status column once the row is filled.
@@ -414,7 +415,8 @@ Err1:
                         sprBasicDetails_Sheet1.Cells(e.Row, 13).Text = drDeductee("Address3").ToString
                         sprBasicDetails_Sheet1.Cells(e.Row, 16).Text = drDeductee("Pin").ToString
                     End If
-                    If cboPANList.SelectedIndex = 2 Then
+                End If
+                If cboPANList.SelectedIndex = 2 Then
                         If dtPrevQuarter.Select("PAN='" & sprBasicDetails_Sheet1.Cells(e.Row, 5).Text & "'").Length > 0 Then
                             drPrevQuarter = dtPrevQuarter.Select("PAN='" & sprBasicDetails_Sheet1.Cells(e.Row, 5).Text & "'")(0)
                             sprBasicDetails_Sheet1.Cells(e.Row, 6).Text = drPrevQuarter("PANStatus").ToString
@@ -431,7 +433,6 @@ Err1:
                             sprBasicDetails_Sheet1.Cells(e.Row, 22).Text = drPrevQuarter("Phone").ToString
                             sprBasicDetails_Sheet1.Cells(e.Row, 23).Text = drPrevQuarter("MobileNo").ToString
                         End If
-                    End If
                 End If
             End If
 
