@@ -322,7 +322,7 @@ L1:
             ' Both sheets are cleared before import, so the imported rows replace what was on
             ' screen rather than adding to it.
             sprBasicDetails_Sheet1.ClearRange(0, 0, sprBasicDetails_Sheet1.RowCount, sprBasicDetails_Sheet1.ColumnCount, True)
-            sprIncomeDetails_Sheet1.ClearRange(0, 0, sprIncomeDetails_Sheet1.RowCount - 1, sprIncomeDetails_Sheet1.ColumnCount - 1, True)
+            sprIncomeDetails_Sheet1.ClearRange(0, 0, sprIncomeDetails_Sheet1.RowCount, sprIncomeDetails_Sheet1.ColumnCount, True)
             'Get Income Table
             If Not GalreRen_TDS.blnIsMySql Then
                 strSQL = "Select * From [TDS_Form15GIncome] where AssesseeNo= " & Val(lblAssesseeNo.Text) _
@@ -365,12 +365,12 @@ L1:
                             'Fill Basic Details
                             Dim lngId As Integer = Val(dr15G("ID").ToString)
                             Dim strUIN = dr15G("UINumber").ToString
-                            ' Every "G" is removed and Val reads only the leading digits as the
+                            ' Every "G" is removed and Val reads only the first nine digits as the
                             ' sequence number. The UIN is then rebuilt from that number using this
                             ' form's FY and TAN.
                             strUIN = Replace(strUIN, "G", "")
                             sprBasicDetails_Sheet1.Cells(intQ15GBasicCleaned_Count, EBasicDetails.RowStatus).Tag = "1"
-                            sprBasicDetails_Sheet1.Cells(intQ15GBasicCleaned_Count, EBasicDetails.SeqNo).Text = Val(strUIN)
+                            sprBasicDetails_Sheet1.Cells(intQ15GBasicCleaned_Count, EBasicDetails.SeqNo).Text = Val(Microsoft.VisualBasic.Left(strUIN, 9))
 
                             If IsNumeric(sprBasicDetails_Sheet1.Cells(intQ15GBasicCleaned_Count, EBasicDetails.SeqNo).Text) Then
                                 sprBasicDetails_Sheet1.Cells(intQ15GBasicCleaned_Count, EBasicDetails.UIN).Text = "G" & Format(Val(sprBasicDetails_Sheet1.Cells(intQ15GBasicCleaned_Count, EBasicDetails.SeqNo).Value), "000000000") & Microsoft.VisualBasic.Left(lblFY.Text, 4) & Microsoft.VisualBasic.Right(lblFY.Text, 2) & txtTAN.Text
