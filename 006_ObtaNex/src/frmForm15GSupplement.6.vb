@@ -59,7 +59,7 @@ L1:
                     ' The name list spans every FY and quarter for this assessee. Only the detail
                     ' table is narrowed to the previous quarter.
                     strQuery = "Select Distinct PAN, AssesseeName as DName from TDS_Form15GSupBasicDetail Where AssesseeNo=" & Val(lblAssesseeNo.Text) & " order by AssesseeName"
-                    If cboQuarter.Text = "Q4" Then
+                    If cboQuarter.Text = "Q1" Then
                         strDetail = "Select * from TDS_Form15GSupBasicDetail Where AssesseeNo=" & Val(lblAssesseeNo.Text) & " And FY ='" & Val(lblFY.Text.Substring(0, 4)) - 1 & "-" & lblFY.Text.Substring(0, 4).Replace("'", "''") & "' And Quarter='Q4' order by AssesseeName"
                     Else
                         ' The quarter steps back by one within the same FY, so Q3 reads the Q2
@@ -211,6 +211,7 @@ L1:
     End Sub
 
     Private Sub GenerateCSV()
+        On Error GoTo L1
         Dim strpath As String
         strpath = System.IO.Directory.GetParent(Application.StartupPath).FullName
         Dim sfdGenXML As New SaveFileDialog
@@ -354,6 +355,11 @@ L1:
 
             ShowMessage("CSV file Generated Successfully in -" & Path.GetDirectoryName(sfiles).ToString)
         End If
+L0:
+        Exit Sub
+L1:
+        MsgBox("Error at FrmForm15GSupplement : GenerateCSV " & vbCrLf & Err.Description, MsgBoxStyle.Information)
+        Resume L0
     End Sub
 
     ''' <summary>
