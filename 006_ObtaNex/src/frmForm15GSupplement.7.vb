@@ -205,7 +205,7 @@ Partial Public Class frmForm15GSupplement
         Dim buffer(objFile.Length) As Byte
         Dim intNoOfBytes As Integer
 
-        Dim strZipFilePath = filePath.Replace("xml", "zip")
+        Dim strZipFilePath = Path.ChangeExtension(filePath, "zip")
         Dim fsr As New FileStream(filePath, FileMode.Open, FileAccess.Read)
         ' An existing zip with the same name is deleted and replaced.
         If File.Exists(strZipFilePath) Then
@@ -245,6 +245,8 @@ Partial Public Class frmForm15GSupplement
 L0:
         Exit Sub
 L1:
+        If fsr IsNot Nothing Then fsr.Close()
+        If objfilestream IsNot Nothing Then objfilestream.Close()
         MsgBox("Error at FrmForm15GSupplement : GenerateRevisedXML: " & vbNewLine & Err.Description, MsgBoxStyle.Information)
         Resume L0
     End Sub
