@@ -207,7 +207,7 @@ Partial Public Class frmForm15GSupplement
         Dim zipPath As String
         di = New IO.FileInfo(filePath)
         Dim fileBytes(di.Length) As Byte
-        zipPath = filePath.Replace("xml", "zip")
+        zipPath = Path.ChangeExtension(filePath, "zip")
         Dim fs As New FileStream(filePath, FileMode.Open, FileAccess.Read)
         If System.IO.File.Exists(zipPath) = True Then System.IO.File.Delete(zipPath)
         Dim strmZipOutputStream As ZipOutputStream
@@ -240,6 +240,9 @@ Partial Public Class frmForm15GSupplement
 Exit_Err:
         Exit Sub
 err_Renamed:
+        If objXmlTextWriter IsNot Nothing Then objXmlTextWriter.Close()
+        If fs IsNot Nothing Then fs.Close()
+        If fsOut IsNot Nothing Then fsOut.Close()
         MsgBox("Error at FrmForm15GSupplement : GenerateOriginalXML: " & vbCrLf & Err.Description, vbInformation)
         Resume Exit_Err
     End Sub
