@@ -217,6 +217,7 @@ L1:
             strSql = "CREATE TABLE [dbo].[TDS_Form15HIncome](" &
                         "	[ID] [bigint] IDENTITY(1,1) NOT NULL," &
                         "	[AssesseeNo] [bigint] NULL," &
+                        "	[FY] [nvarchar](20) NULL," &
                         "	[PAN] [nvarchar](50) NULL," &
                         "	[SrNo] [bigint] NULL," &
                         "	[IDNoOfAccount] [nvarchar](max) NULL," &
@@ -242,6 +243,7 @@ L1:
             strSql = "CREATE TABLE IF NOT EXISTS TDS_Form15HIncome(
             ID bigint NOT NULL AUTO_INCREMENT,
             AssesseeNo bigint NULL,
+            FY nvarchar(20) NULL,
             PAN nvarchar(50) NULL,
             SrNo bigint NULL,
             IDNoOfAccount nvarchar(500) NULL,
