@@ -24,7 +24,6 @@ Partial Public Class frmForm15H
         txtNameOfPremises.Text = frmAssesseeIndex.txtPremises.Text
         txt15HArea.Text = frmAssesseeIndex.txtArea.Text
         txt15HRoad.Text = frmAssesseeIndex.txtRoad.Text
-        txt15HName.Text = strAssesseeName
         txt15HPreviousYear.Text = frmAssesseeIndex.cboFY.Text
         txt15HAssessementYear.Text = lblAY.Text
         txt15HMobile.Text = frmAssesseeIndex.txtMobile1.Text
