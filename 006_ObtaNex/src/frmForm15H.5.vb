@@ -147,10 +147,12 @@ Partial Public Class frmForm15H
                     txt15HTelephone.Text = IIf(IsDBNull(dr!Phone), "", dr!Phone)
                     txt15HMobile.Text = IIf(IsDBNull(dr!MobileNo), "", dr!MobileNo)
                 Else
-                    ' The not-found path blanks the address and contact fields but leaves
-                    ' txtNameOfAssessee and the date of birth as they were.
+                    ' The not-found path blanks the name, date of birth, address and contact
+                    ' fields.
                     txt15HPAN.Text = ""
                     txt15HName.Text = ""
+                    txtNameOfAssessee.Text = ""
+                    txt15HDOB.Text = "__/__/____"
                     txt15Hflat.Text = ""
                     txtNameOfPremises.Text = ""
                     txt15HArea.Text = ""
@@ -191,6 +193,8 @@ Partial Public Class frmForm15H
                 Else
                     txt15HPAN.Text = ""
                     txt15HName.Text = ""
+                    txtNameOfAssessee.Text = ""
+                    txt15HDOB.Text = "__/__/____"
                     txt15Hflat.Text = ""
                     txtNameOfPremises.Text = ""
                     txt15HArea.Text = ""
