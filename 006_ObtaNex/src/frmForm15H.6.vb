@@ -11,8 +11,8 @@ Partial Public Class frmForm15H
         txt15hTAN.Text = My.Forms.frmAssesseeIndex.txtTAN.Text
 
         Dim strK As String = ""
-        ' The flat field is taken as is, even when empty. Each later non-empty part is appended
-        ' after ", ", and the state is wrapped in parentheses without a comma.
+        ' The flat field is taken as is. Each later non-empty part is appended after ", ", and the
+        ' state is wrapped in parentheses without a comma; an empty flat's leading ", " is dropped.
         strK = My.Forms.frmAssesseeIndex.txtFlat.Text
         If My.Forms.frmAssesseeIndex.txtPremises.Text <> "" Then
             strK = strK + ", " + My.Forms.frmAssesseeIndex.txtPremises.Text
@@ -32,6 +32,7 @@ Partial Public Class frmForm15H
         If My.Forms.frmAssesseeIndex.cboState.Text <> "" Then
             strK = strK + " (" + My.Forms.frmAssesseeIndex.cboState.Text + " )"
         End If
+        If strK.StartsWith(", ") Then strK = strK.Substring(2)
         txt15HAddress.Text = strK
         txt15HEmail2.Text = My.Forms.frmAssesseeIndex.txtEmail1.Text
         txt15HSTD2.Text = My.Forms.frmAssesseeIndex.txtSTD1.Text
