@@ -23,7 +23,6 @@ Partial Public Class frmForm15HOld
         txtNameOfPremises.Text = frmAssesseeIndex.txtPremises.Text
         txt15HArea.Text = frmAssesseeIndex.txtArea.Text
         txt15HRoad.Text = frmAssesseeIndex.txtRoad.Text
-        txt15HName.Text = strAssesseeName
         ' Both the previous year and the last assessment year are taken from the master's
         ' financial-year combo.
         txt15HPreviousYear.Text = frmAssesseeIndex.cboFY.Text
