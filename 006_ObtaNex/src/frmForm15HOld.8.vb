@@ -33,6 +33,7 @@ Partial Public Class frmForm15HOld
             sSQL = "Select * From TDS_DeducteeDetails " & _
                     "Where PAN ='" & Replace(cbo15HNameOfAssessee.Items(cbo15HNameOfAssessee.SelectedIndex)(0).ToString, "'", "''") & "'"
             CheckDatabaseConnection()
+            txt15HDOB.Text = "__/__/____"
 
             ' Both database branches read the same columns into the same fields, so a change to
             ' one must be made to the other.
@@ -192,9 +193,11 @@ Partial Public Class frmForm15HOld
                     txt15HPresentWard.Text = IIf(IsDBNull(oDataRead.Item("Ward")), "", oDataRead.Item("Ward"))
                     txt15HLastAssessement.Text = lblFY.Text
                 Else
-                    ' On a miss, the assessee name box and the date of birth keep their current
-                    ' contents, unlike the other fields.
+                    ' On a miss, every field is cleared, including the assessee name box and the
+                    ' date of birth.
                     txt15HPAN.Text = ""
+                    txtNameOfAssessee.Text = ""
+                    txt15HDOB.Text = "__/__/____"
                     txt15HName.Text = ""
                     txt15Hflat.Text = ""
                     txtNameOfPremises.Text = ""
@@ -247,6 +250,8 @@ Partial Public Class frmForm15HOld
                 Else
                     txt15HPAN.Text = ""
                     txt15HName.Text = ""
+                    txtNameOfAssessee.Text = ""
+                    txt15HDOB.Text = "__/__/____"
                     txt15Hflat.Text = ""
                     txtNameOfPremises.Text = ""
                     txt15HArea.Text = ""
@@ -273,6 +278,8 @@ L0:
         Exit Sub
 L1:
         MsgBox("Error at frmForm15G : cboNameOfAssessee_SelectedIndexChanged " & vbCrLf & Err.Description, MsgBoxStyle.Information)
+        If Not oDataRead Is Nothing AndAlso Not oDataRead.IsClosed Then oDataRead.Close()
+        If Not oDataReadMysql Is Nothing AndAlso Not oDataReadMysql.IsClosed Then oDataReadMysql.Close()
         ' Resume clears the error state before leaving through L0.
         Resume L0
     End Sub
