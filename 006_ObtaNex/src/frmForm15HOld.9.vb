@@ -25,6 +25,7 @@ Partial Public Class frmForm15HOld
 
             txt15HNameOfPerson.Text = ""
             txt15HPANOfPerson.Text = ""
+            txt15hTAN.Text = ""
             txt15HAddress.Text = ""
             txt15HEmail2.Text = ""
             txt15HSTD2.Text = ""
