@@ -77,13 +77,16 @@ Partial Public Class frmForm15HSupplement
             ' joined by " - ". Only column 3 goes through ReplaceSpecialCharacter.
             FileName = sprBasicDetails_Sheet1.Cells(intBasicRow, 2).Text & " - " & ReplaceSpecialCharacter(sprBasicDetails_Sheet1.Cells(intBasicRow, 3).Text) & " - " & sprBasicDetails_Sheet1.Cells(intBasicRow, 4).Text
 
-            ' These five characters become spaces across the whole name. "A/B (X)" becomes "A B  X
+            ' These eight characters become spaces across the whole name. "A/B (X)" becomes "A B  X
             ' ".
             FileName = Replace(FileName, "(", " ")
             FileName = Replace(FileName, "*", " ")
             FileName = Replace(FileName, "/", " ")
             FileName = Replace(FileName, "'", " ")
             FileName = Replace(FileName, ")", " ")
+            FileName = Replace(FileName, ":", " ")
+            FileName = Replace(FileName, "?", " ")
+            FileName = Replace(FileName, "\", " ")
 
             ' The checkbox picks BulkExportWordtoPdf. When it is clear, Crystal writes the PDF
             ' directly to the chosen folder.
@@ -127,11 +130,11 @@ L1:
         SetCrText(Report.ReportToView, "txt15HCPremises", sprBasicDetails_Sheet1.Cells(intBasicRow, 11).Text) 'Address Premises or Building No.
         SetCrText(Report.ReportToView, "txt15HCBlock", sprBasicDetails_Sheet1.Cells(intBasicRow, 9).Text) 'Address Block No.
         SetCrText(Report.ReportToView, "txt15HCRoad", sprBasicDetails_Sheet1.Cells(intBasicRow, 10).Text) 'Address Road
-        SetCrText(Report.ReportToView, "txt15HCTown", sprBasicDetails_Sheet1.Cells(intBasicRow, 11).Text) 'Address Town
+        SetCrText(Report.ReportToView, "txt15HCTown", sprBasicDetails_Sheet1.Cells(intBasicRow, 13).Text) 'Address Town
         SetCrText(Report.ReportToView, "txt15HCArea", sprBasicDetails_Sheet1.Cells(intBasicRow, 12).Text) 'Address Area/Locality
         SetCrText(Report.ReportToView, "txt15HCState", sprBasicDetails_Sheet1.Cells(intBasicRow, 16).Text) 'Address State
         SetCrText(Report.ReportToView, "txt15HCPIN", sprBasicDetails_Sheet1.Cells(intBasicRow, 14).Text) 'Address PIN
-        SetCrText(Report.ReportToView, "txt15HCEmail", sprBasicDetails_Sheet1.Cells(intBasicRow, 19).Text) 'Email ID
+        SetCrText(Report.ReportToView, "txt15HCEmail", sprBasicDetails_Sheet1.Cells(intBasicRow, 18).Text) 'Email ID
         SetCrText(Report.ReportToView, "txt15HCTelephone", sprBasicDetails_Sheet1.Cells(intBasicRow, 19).Text & "-" & sprBasicDetails_Sheet1.Cells(intBasicRow, 20).Text) 'Land Line
         SetCrText(Report.ReportToView, "txtMobile1", sprBasicDetails_Sheet1.Cells(intBasicRow, 21).Text) 'Mobile No
 
@@ -158,7 +161,7 @@ L1:
         End If
 
         If sprBasicDetails_Sheet1.Cells(intBasicRow, 8).Text = "" Then
-            SetCrText(Report.ReportToView, "txt15HAssessementYear", Microsoft.VisualBasic.Left(lblFY.Text, 4) & "-" & Val(Microsoft.VisualBasic.Right(lblFY.Text, 4)) + CDbl(1))
+            SetCrText(Report.ReportToView, "txt15HAssessementYear", Microsoft.VisualBasic.Right(lblFY.Text, 4) & "-" & Val(Microsoft.VisualBasic.Right(lblFY.Text, 4)) + CDbl(1))
         Else
             ' The same precedence applies here. A PY of "2023-24" gives "2024" & "-" & (2023 + 2),
             ' which is "2024-2025".
@@ -384,6 +387,7 @@ L1:
         file = System.IO.File.OpenText(user_file.FileName)
 
         If MsgBox("This will clear the Form 15H Basic Details Table and Fill from the File you are importing." & vbCrLf & "Do you want to continue?", MsgBoxStyle.Information + MsgBoxStyle.YesNo, "GalreRen e-TDS") = MsgBoxResult.No Then
+            file.Close()
             Exit Sub
         End If
 
@@ -414,17 +418,13 @@ L1:
             strLine = file.ReadLine
 
             If lngRowNum = 0 Then
-                ' This runs when the first line is read, so an empty file deletes nothing. Once
-                ' any line is read, the existing rows for this assessee, FY, quarter and return
-                ' type are deleted, even if no row is later imported.
-                strSQL = "Delete from " & strTable & " Where AssesseeNo =" & Val(lblAssesseeNo.Text) & " And FY='" & EscapeSqlText(lblFY.Text) & "' And Quarter='" & EscapeSqlText(cboQuarter.Text) & "' And ReturnType ='" & EscapeSqlText(cboReturnType.Text) & "'"
-                RunSql(strSQL)
+                ' This runs when the first line is read.
                 ' ID = -1 returns no rows, which gives an empty table with the real schema. strSQL
                 ' keeps this select so that UpdateDataSet can reuse it when saving.
                 strSQL = "Select * From " & strTable & " Where ID =-1"
                 tmpTable = GetTable(strSQL)
                 ' Data rows are taken only when the first line starts with "Record Type".
-                ' Otherwise every line is skipped, but the delete above has already run.
+                ' Otherwise every line is skipped and nothing is deleted.
                 If strLine.ToString.StartsWith("Record Type") Then
                     blnColumnHeader = True
                 End If
@@ -499,9 +499,13 @@ L1:
             End If
             lngRowNum = lngRowNum + 1
         Loop
-        ' All rows are written in one call after the loop. An error anywhere earlier in the file
-        ' means none are written.
-        If tmpTable.Rows.Count > 0 Then UpdateDataSet(strSQL, tmpTable)
+        ' The existing rows for this assessee, FY, quarter and return type are deleted only when
+        ' rows were read, and all rows are written in one call after the loop. An error anywhere
+        ' earlier in the file means nothing is deleted and none are written.
+        If tmpTable.Rows.Count > 0 Then
+            RunSql("Delete from " & strTable & " Where AssesseeNo =" & Val(lblAssesseeNo.Text) & " And FY='" & EscapeSqlText(lblFY.Text) & "' And Quarter='" & EscapeSqlText(cboQuarter.Text) & "' And ReturnType ='" & EscapeSqlText(cboReturnType.Text) & "'")
+            UpdateDataSet(strSQL, tmpTable)
+        End If
 
         tmpTable.Clear()
         lblStatus.Text = "Please wait loading updated records.."
@@ -511,6 +515,7 @@ L1:
         ' The grid is reloaded from the database so it shows the imported rows.
         LoadBasicDetails()
 L0:
+        If file IsNot Nothing Then file.Close()
         Exit Sub
 
 L1:
