@@ -9,7 +9,7 @@ Partial Public Class frmForm15HSupplement
     Private Sub Import15HIncomeDetailsTabDelimitedFile()
         ' Any error shows its description and leaves through L0, so no later step runs.
         On Error GoTo L1
-        Dim intSerialNo As Integer
+        Dim intSerialNo As Integer = 1
         Dim strSourceFileName As String
         Dim olddbtrs As OpenFileDialog = New OpenFileDialog
         olddbtrs.Filter = "Form 15H Income Details Tab Delimited Files (*.txt)| *.txt"
@@ -21,7 +21,7 @@ Partial Public Class frmForm15HSupplement
         ' The file is already open when this prompt appears. Choosing No exits before anything is
         ' deleted.
         If MsgBox("This will clear the Form 15H Income Details Table and Fill from the File you are importing." & vbCrLf &
-               "Do you want to continue?", MsgBoxStyle.Information + MsgBoxStyle.YesNo, "TaxPro e-TDS") = MsgBoxResult.No Then Exit Sub
+               "Do you want to continue?", MsgBoxStyle.Information + MsgBoxStyle.YesNo, "TaxPro e-TDS") = MsgBoxResult.No Then GoTo L0
         Dim strUpdate As String
         Dim strTableName As String = "TDS_Form15HSupIncomeDetail"
 
@@ -39,8 +39,7 @@ Partial Public Class frmForm15HSupplement
         ' The delete uses the same four keys that each imported row gets below, so only this
         ' assessee, FY, quarter and return type are replaced. Single quotes are doubled for the
         ' text values.
-        strUpdate = "Delete from " & strTableName & " Where AssesseeNo =" & Val(lblAssesseeNo.Text) & " And FY='" & lblFY.Text.Replace("'", "''") & "' And Quarter='" & cboQuarter.Text.Replace("'", "''") & "'And  ReturnType ='" & cboReturnType.Text.Replace("'", "''") & "'"
-        Connect.RunSql(strUpdate)
+        Dim strDelete As String = "Delete from " & strTableName & " Where AssesseeNo =" & Val(lblAssesseeNo.Text) & " And FY='" & lblFY.Text.Replace("'", "''") & "' And Quarter='" & cboQuarter.Text.Replace("'", "''") & "'And  ReturnType ='" & cboReturnType.Text.Replace("'", "''") & "'"
         ' ID -1 matches no row, so this returns an empty table that carries the columns NewRow
         ' needs.
         strUpdate = "Select * From " & strTableName & " Where ID =-1"
@@ -69,8 +68,8 @@ Partial Public Class frmForm15HSupplement
                         dr("Quarter") = cboQuarter.Text
                         dr("ReturnType") = cboReturnType.Text
 
-                        ' intSerialNo is never set before the loop, so the first imported row gets
-                        ' SrNo 0.
+                        ' intSerialNo starts at 1 before the loop, so the first imported row gets
+                        ' SrNo 1.
                         dr("SrNo") = intSerialNo
                         ' The UIN is "H", the first column zero-padded to nine digits, the first
                         ' four and last two characters of the FY, then the TAN. For example,
@@ -109,13 +108,15 @@ Partial Public Class frmForm15HSupplement
             lngRecNo += 1
         Loop
         ' Rows are written only here, after the whole file is parsed, using the same select that
-        ' built dt. The delete above has already run, so any error before this line skips the
-        ' write.
+        ' built dt. The delete built above also runs only here, so an error while parsing leaves
+        ' the stored rows in place.
+        Connect.RunSql(strDelete)
         Connect.UpdateDataSet(strUpdate, dt)
         lblStatus.Text = "Please wait loading updated records.."
         lblStatus.Text = "15H Income Details Tab Delimited File Imported Successfully"
         LoadIncomeDetails()
 L0:
+        If oFile IsNot Nothing Then oFile.Close()
         Exit Sub
 L1:
         MsgBox("frmForm15Hupplement - Import15HIncomeDetailsTabDelimitedFile" & vbCrLf & Err.Description, MsgBoxStyle.Information)
@@ -233,6 +234,8 @@ L1:
             ' Only the first matching row's AckNo is read.
             If reader.Read Then
                 txtAckNo.Text = reader("AckNo").ToString
+            Else
+                txtAckNo.Text = ""
             End If
             reader.Close()
             ' When no stored AckNo exists, the previous PRN for this FY and quarter is shown
