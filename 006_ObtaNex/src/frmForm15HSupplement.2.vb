@@ -207,6 +207,7 @@ ErrHandler:
                 "AssesseeName nvarchar(500) NULL," &
                 "PAN nvarchar(50) NULL," &
                 "DOB nvarchar(20) NULL," &
+                "Aadhar nvarchar(100) NULL," &
                 "PY nvarchar(10) NULL," &
                 "Flat nvarchar(200) NULL," &
                 "Road nvarchar(200) NULL," &
@@ -445,7 +446,6 @@ ErrHandler:
 ' Nothing is rolled back here on failure. A table already passed to UpdateDataSet stays saved, so
 ' basic details are kept when the income save fails.
 ErrPart:
-        blnFormChange = False
         Exit Sub
 
 ErrHandler:
