@@ -174,7 +174,7 @@ L1:
         sprBasicDetails_Sheet1.Cells(e.Row, 0).Tag = "1"
         blnFormChange = True
 
-        If e.Column = 3 Then
+        If e.Column = 4 Then
             If cboPANList.Text <> "" Then
                 ' The name/PAN table runs first to fill the counterpart of the chosen value. The
                 ' selected source below then fills DOB and address.
@@ -249,7 +249,7 @@ L1:
                             sprBasicDetails_Sheet1.Cells(e.Row, 6).Text = ""
                         End If
 
-                        sprBasicDetails_Sheet1.Cells(e.Row, 8).Text = dr("Flat").ToString()
+                        sprBasicDetails_Sheet1.Cells(e.Row, 9).Text = dr("Flat").ToString()
                         sprBasicDetails_Sheet1.Cells(e.Row, 10).Text = dr("Road").ToString()
                         sprBasicDetails_Sheet1.Cells(e.Row, 11).Text = dr("Premises").ToString()
                         sprBasicDetails_Sheet1.Cells(e.Row, 12).Text = dr("Area").ToString()
