@@ -234,7 +234,7 @@ L1:
             ' Both grids are emptied before any query runs, so a failed import leaves them blank
             ' rather than half old and half new.
             sprBasicDetails_Sheet1.ClearRange(0, 0, sprBasicDetails_Sheet1.RowCount, sprBasicDetails_Sheet1.ColumnCount, True)
-            sprIncomeDetails_Sheet1.ClearRange(0, 0, sprIncomeDetails_Sheet1.RowCount - 1, sprIncomeDetails_Sheet1.ColumnCount - 1, True)
+            sprIncomeDetails_Sheet1.ClearRange(0, 0, sprIncomeDetails_Sheet1.RowCount, sprIncomeDetails_Sheet1.ColumnCount, True)
             ' All income lines for the assessee and year are read once, ordered by ParentID and
             ' ID, then filtered per declaration with DataTable.Select.
             SQl = "Select * From TDS_Form15HIncome where AssesseeNo= " & CLng(Val(lblAssesseeNo.Text)).ToString & "  and FY='" & Replace(lblFY.Text, "'", "''") & "' Order by ParentID,ID"
