@@ -382,9 +382,8 @@ L1:
         ' Read returns is written to the zip.
         Dim buff(fil.Length) As Byte
         Dim ioStream As System.IO.FileStream
-        ' Replace is case-sensitive and changes every "xml" in the whole path, folder names
-        ' included, not only the extension.
-        Dim strZipPath As String = filePath.Replace("xml", "zip")
+        ' The zip path is the XML path with only the extension changed to ".zip".
+        Dim strZipPath As String = IO.Path.ChangeExtension(filePath, "zip")
 
         ioStream = New System.IO.FileStream(filePath, IO.FileMode.Open, IO.FileAccess.Read)
         If System.IO.File.Exists(strZipPath) Then System.IO.File.Delete(strZipPath)
