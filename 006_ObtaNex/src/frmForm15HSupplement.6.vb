@@ -100,7 +100,7 @@ Partial Public Class frmForm15HSupplement
 
 
             writer.WriteElementString("ns2:FlatDoorNo", sprBasicDetails_Sheet1.Cells(n, 7).Text.Trim)
-            If sprBasicDetails_Sheet1.Cells(n, 8).Text <> "" Then
+            If sprBasicDetails_Sheet1.Cells(n, 9).Text <> "" Then
                 writer.WriteElementString("ns2:PremisesName", sprBasicDetails_Sheet1.Cells(n, 9).Text.Trim)
             Else
                 writer.WriteElementString("ns2:PremisesName", "")
@@ -198,7 +198,7 @@ Partial Public Class frmForm15HSupplement
         Dim strZipFileName As String
         Dim objZipOut As ZipOutputStream
         Dim objZipEntry As ZipEntry
-        strZipFileName = filePath.Replace("xml", "zip")
+        strZipFileName = System.IO.Path.ChangeExtension(filePath, "zip")
 
         Dim SrcStream As FileStream
         Dim DestStream As FileStream
@@ -250,6 +250,11 @@ Partial Public Class frmForm15HSupplement
         End If
 
 ExitPoint:
+        On Error Resume Next
+        If writer IsNot Nothing Then writer.Close()
+        If objZipOut IsNot Nothing Then objZipOut.Close()
+        If DestStream IsNot Nothing Then DestStream.Close()
+        If SrcStream IsNot Nothing Then SrcStream.Close()
         Exit Sub
 
 ErrHandle:
