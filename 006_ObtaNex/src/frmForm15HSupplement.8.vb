@@ -39,6 +39,7 @@ Partial Public Class frmForm15HSupplement
         ' Header fields are cleared before reading so values from a previously loaded file do not
         ' survive when the new file omits an element.
         cboQuarter.Text = ""
+        txtAckNo.Text = ""
         lblFY.Text = ""
         cboReturnType.Text = ""
         txtTAN.Text = ""
