@@ -49,7 +49,9 @@ Partial Public Class frmForm15HSupplement
 
 
         ' create a schema collection, add the schema, and put this in a reader
-        colSchColl.Add(Nothing, New XmlTextReader(Application.StartupPath & "\Schema\15H\\Form15H.xsd"))
+        Dim xsdReader As New XmlTextReader(Application.StartupPath & "\Schema\15H\\Form15H.xsd")
+        colSchColl.Add(Nothing, xsdReader)
+        xsdReader.Close()
 
         Mtreader = New XmlTextReader(FileDlg.FileName)
         Mreader = New XmlValidatingReader(Mtreader)
@@ -74,8 +76,7 @@ Partial Public Class frmForm15HSupplement
         Mreader.Close()
 
         If ErrorFileName = "" Then
-            MessageBox.Show(strErrDetails)
-            Shell("notepad.exe " & ErrorFileName, AppWinStyle.MaximizedFocus)
+            If Not blnValid Then MessageBox.Show(strErrDetails)
         Else
             ' Closing file 1 flushes the log before Notepad is offered to open it below.
             FileClose(1)
@@ -103,6 +104,8 @@ exit_Handler:
 
 err_Handler:
         MsgBox(Err.Number & " " & Err.Description, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "FrmForm15HSupplement - Error")
+        If Not Mtreader Is Nothing Then Mtreader.Close()
+        If ErrorFileName <> "" Then FileClose(1)
         Resume exit_Handler
     End Sub
 
@@ -126,7 +129,9 @@ err_Handler:
         End If
 
         ' create a schema collection, add the schema, and put this in a reader
-        colSchColl.Add(Nothing, New XmlTextReader(Application.StartupPath & "\Schema\15H\\Form15H.xsd"))
+        Dim xsdReader As New XmlTextReader(Application.StartupPath & "\Schema\15H\\Form15H.xsd")
+        colSchColl.Add(Nothing, xsdReader)
+        xsdReader.Close()
 
         ' the validation will occur against the info set in the schema collection
         Mtreader = New XmlTextReader(strXMLFile)
@@ -144,8 +149,7 @@ err_Handler:
         Mreader.Close()
 
         If ErrorFileName = "" Then
-            MessageBox.Show(strErrDetails)
-            Shell("notepad.exe " & ErrorFileName, AppWinStyle.MaximizedFocus)
+            If Not blnValid Then MessageBox.Show(strErrDetails)
         Else
             FileClose(1)
         End If
@@ -172,6 +176,8 @@ exit_Handler:
 
 err_Handler:
         MsgBox(Err.Number & " " & Err.Description, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "FrmForm15HSupplement - ValidateXML")
+        If Not Mtreader Is Nothing Then Mtreader.Close()
+        If ErrorFileName <> "" Then FileClose(1)
         Resume exit_Handler
     End Sub
 
@@ -346,8 +352,9 @@ err_Handler:
     Private Sub btnBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowse.Click
         On Error Resume Next
         Dim fbDialog As New FolderBrowserDialog
-        fbDialog.ShowDialog()
-        txtExportPath.Text = fbDialog.SelectedPath
+        If fbDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            txtExportPath.Text = fbDialog.SelectedPath
+        End If
     End Sub
 
     ''' <summary>
