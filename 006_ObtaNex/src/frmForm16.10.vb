@@ -150,13 +150,13 @@ Partial Public Class frmForm16
             If blnIsMySql = False Then
                 strQuery = "Select * From " & strTableName & " where AssesseeNo = " & lblAssesseeNo.Text & " And isnull(UpdationMode,'') Not IN ('Delete')   And ReturnType = '" & IIf(blnRevised = True, "Revised", "Original") & "' And LTRIM(RTRIM(EmployeeName)) ='" & strEmployeeNameSql & "'"
             Else
-                strQuery = "Select * From " & strTableName & " where AssesseeNo = " & lblAssesseeNo.Text & " And isnull(UpdationMode,'') Not IN ('Delete')   And ReturnType = '" & IIf(blnRevised = True, "Revised", "Original") & "' And LTRIM(RTRIM(EmployeeName)) ='" & strEmployeeNameSql & "'"
+                strQuery = "Select * From " & strTableName & " where AssesseeNo = " & lblAssesseeNo.Text & " And Ifnull(UpdationMode,'') Not IN ('Delete')   And ReturnType = '" & IIf(blnRevised = True, "Revised", "Original") & "' And LTRIM(RTRIM(EmployeeName)) ='" & strEmployeeNameSql & "'"
             End If
         Else
             If blnIsMySql = False Then
                 strQuery = "Select * From " & strTableName & " where AssesseeNo = " & lblAssesseeNo.Text & " And Isnull(UpdationMode,'') Not IN ('Delete')   And ReturnType = '" & IIf(blnRevised = True, "Revised", "Original") & "' And LTRIM(RTRIM(PAN)) ='" & strPANSql & "'"
             Else
-                strQuery = "Select * From " & strTableName & " where AssesseeNo = " & lblAssesseeNo.Text & " And Isnull(UpdationMode,'') Not IN ('Delete')   And ReturnType = '" & IIf(blnRevised = True, "Revised", "Original") & "' And LTRIM(RTRIM(PAN)) ='" & strPANSql & "'"
+                strQuery = "Select * From " & strTableName & " where AssesseeNo = " & lblAssesseeNo.Text & " And Ifnull(UpdationMode,'') Not IN ('Delete')   And ReturnType = '" & IIf(blnRevised = True, "Revised", "Original") & "' And LTRIM(RTRIM(PAN)) ='" & strPANSql & "'"
 
             End If
 
@@ -343,7 +343,7 @@ Partial Public Class frmForm16
                     rs16Mysql.Close()
                 End If
             End If
-            UpdateDataSet(strQuery, tblOtherSourceIncome_16)
+            UpdateDataSet("Select * From TDS_TRACES_Form16_Deduction10_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAYSql & "'  And FormType ='16-Corporate' And CertificateNo='" & strCertNoSql & "'", tblOtherSourceIncome_16)
 
 
             'END Of Deduction as per 10
@@ -441,7 +441,7 @@ Partial Public Class frmForm16
                 End If
             End If
 
-            UpdateDataSet(strQuery, tblOtherSourceIncome_16B)
+            UpdateDataSet("Select * From TDS_TRACES_Form16_Other_Income_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAYSql & "'  And FormType ='16-Corporate' And CertificateNo='" & strCertNoSql & "'", tblOtherSourceIncome_16B)
 
             strTableName_InvestmentF16 = "TDS_AnnualInvestment80CCE"
 
@@ -704,7 +704,7 @@ Partial Public Class frmForm16
             End If
 
             ' The Chapter VI-A rows, including any 80CCG row, are saved once per computation row.
-            UpdateDataSet(strQuery, tbl16B_ChapVIA_Deduc)
+            UpdateDataSet("Select * From TDS_TRACES_Form16_ChapVIA_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAYSql & "'  And FormType ='16-Corporate' And CertificateNo='" & strCertNoSql & "'", tbl16B_ChapVIA_Deduc)
             i = i + 1
         Loop
 
