@@ -291,13 +291,14 @@ L1:
 
 
         Next
+        sqlstring = "Select * From TDS_TRACES_Certificate_Info_16 Where AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & Strings.Left(txtAY.Text, 4) & "' And FormType='" & strFormType & "'"
         UpdateDataSet(sqlstring, rsCertificateInfo)
 
 L0:
         Exit Sub
 L1:
         MsgBox("Error at frmForm16 : GenerateCertificateFromComputation " & vbCrLf & Err.Description, MsgBoxStyle.Information)
-        Resume L0
+        Err.Raise(Err.Number, Err.Source, Err.Description)
 
     End Sub
 
