@@ -25,15 +25,14 @@ Partial Public Class frmForm16
         ' Only the first four characters are stored and matched, so "2025-26" becomes "2025".
         Dim strAYSql As String = SqlText(Strings.Left(txtAY.Text, 4))
         ' Clearing this certificate's rows first makes each import a full replacement, so running
-        ' it twice leaves one set of rows, not two. The delete runs before any quarter is checked.
+        ' it twice leaves one set of rows, not two. The delete runs only after every quarter has been read.
         ' If no quarter table exists, the certificate ends up with no annexure rows at all.
-        strSQL = "Delete From TDS_TRACES_AnnexureII_TDS_Details_16 Where AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & strAYSql & "' And FormType='" & "16-24Q" & "' And CertificateNo='" & strCertNoSql & "'"
-        RunSql(strSQL)
-        ' This uses the same filter as the delete, so right after it the query returns an empty
-        ' table that still carries the column layout. UpdateDataSet at the end is given this same
+        ' This uses the same filter as the delete. The loaded rows are cleared so the table is
+        ' empty but still carries the column layout. UpdateDataSet at the end is given this same
         ' text, so the delete filter and this filter must stay in step.
         strSelectSQL = "Select * From TDS_TRACES_AnnexureII_TDS_Details_16 Where AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & strAYSql & "' And FormType='16-24Q' And CertificateNo='" & strCertNoSql & "'"
         Dim oTable As DataTable = GetTable(strSelectSQL)
+        oTable.Clear()
         ' Reused for every quarter and reassigned before each use.
         Dim strChallan, strTDS As String
         'Q1
@@ -548,16 +547,16 @@ Partial Public Class frmForm16
             End If
         End If
         ' All quarters are written here in one call. An error anywhere above jumps to L1 and skips
-        ' this line. The rows already deleted are then not replaced, and the certificate is left
-        ' without annexure rows.
+        ' the delete and this line, so the existing annexure rows are kept.
+        strSQL = "Delete From TDS_TRACES_AnnexureII_TDS_Details_16 Where AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & strAYSql & "' And FormType='" & "16-24Q" & "' And CertificateNo='" & strCertNoSql & "'"
+        RunSql(strSQL)
         UpdateDataSet(strSelectSQL, oTable)
 L0:
         Exit Sub
 L1:
-        ' The error is shown and the sub exits through L0. The caller is not told, so it cannot
-        ' tell a failed import from one that found nothing.
+        ' The error is shown and raised again, so the caller does not report a success.
         MsgBox("Error at frmForm16 : ImportAnnexureII " & vbCrLf & Err.Description, MsgBoxStyle.Information)
-        Resume L0
+        Err.Raise(Err.Number, Err.Source, Err.Description)
     End Sub
 
     ''' <summary>
