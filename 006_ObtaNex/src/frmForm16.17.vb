@@ -48,6 +48,7 @@ Partial Public Class frmForm16
           & "AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & Microsoft.VisualBasic.Left(txtAY.Text, 4) _
           & "' And FormType='16-Corporate' And CertificateNo='" & Replace(strCertNo, "'", "''") & "'"
         dtAnnexureIITDSD = GetTable(strSql)
+        strTable = strSql
 
         Dim str_Computation_Challan As String = ""
         Dim str_Salary_TDSTransaction As String = ""
@@ -641,7 +642,7 @@ Partial Public Class frmForm16
 
         ' Rows from all four quarters are handed over in one call, only after the last quarter is
         ' read. If the transaction table was missing, the row set is empty.
-        UpdateDataSet(strSql, dtAnnexureIITDSD)
+        UpdateDataSet(strTable, dtAnnexureIITDSD)
 
 L0:
      Exit Sub
