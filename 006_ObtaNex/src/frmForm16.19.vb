@@ -47,14 +47,14 @@ Partial Public Class frmForm16
         Dim dtTableAnnexureIBIN As New DataTable
         Dim drowAnnexureIBIN As DataRow
         Dim str1 As String = ""
+        Dim strDelete As String = ""
 
-        str1 = "Delete From TDS_TRACES_AnnexureI_BIN_Details_16 " _
+        strDelete = "Delete From TDS_TRACES_AnnexureI_BIN_Details_16 " _
             & "Where AssesseeNo=" & lblAssesseeNo.Text & " " _
             & "And AY='" & Strings.Left(txtAY.Text, 4) & "' " _
             & "And FormType='16-Corporate' " _
             & "And CertificateNo='" & Replace(strCertNo, "'", "''") & "'"
         DataGateway.CheckDatabaseConnection()
-        Connect.RunSql(str1)
 
         str1 = "Select * From TDS_TRACES_AnnexureI_BIN_Details_16 " _
             & "Where AssesseeNo=" & lblAssesseeNo.Text & " " _
@@ -708,13 +708,14 @@ Partial Public Class frmForm16
 
 
 
+        Connect.RunSql(strDelete)
         Connect.UpdateDataSet(str1, dtTableAnnexureIBIN)
 
 Exit_Err:
         Exit Sub
 Err_Renamed:
         MsgBox("Error at frmForm16 : ImportAnnexureIComputation " & vbCrLf & Err.Description, MsgBoxStyle.Information)
-        Resume Exit_Err
+        Err.Raise(Err.Number, Err.Source, Err.Description)
 
     End Sub
 
