@@ -44,6 +44,7 @@ Partial Public Class frmForm16
                                                " And FormType='16-Corporate' And CertificateNo='" & Replace(strCertNo, "'", "''") & "'"
 
         dt = Connect.GetTable(strSQL)
+        Dim strSummarySQL As String = strSQL
 
         ' Each quarter picks its own return type. Only the exact text "Revised" selects revised
         ' rows. Any other combo text, including empty, selects "Original".
@@ -376,7 +377,7 @@ Partial Public Class frmForm16
 
         ' dt holds only the rows added above, all new, since the matching rows were deleted before
         ' it was loaded.
-        Connect.UpdateDataSet(strSQL, dt)
+        Connect.UpdateDataSet(strSummarySQL, dt)
 
 ExitPart:
         Exit Sub
