@@ -10,9 +10,11 @@ Partial Public Class frmForm16
     Private Sub GetCertificateNo()
 10:     On Error GoTo L1
         Dim sqlStr, strNo As String
+        Dim dtrCN As SqlDataReader = Nothing
+        Dim mysqlrdr As MySql.Data.MySqlClient.MySqlDataReader = Nothing
         If blnIsMySql = False Then
 20:         sqlStr = "Select Max(Convert(bigint,Replace(CertificateNo,'M-" & Replace(Microsoft.VisualBasic.Left(txtTAN.Text, 3), "'", "''") & "-" & Replace(frmAssesseeIndex.cboFY.Text, "'", "''") & "-' ,''))) as CNO From [TDS_TRACES_Certificate_Info_16]  Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & Replace(Microsoft.VisualBasic.Left(txtAY.Text, 4), "'", "''") & "' And FormType='16-Manual'"
-30:         Dim dtrCN As SqlDataReader = GetReader(sqlStr)
+30:         dtrCN = GetReader(sqlStr)
 40:         If dtrCN.Read Then
 50:             strNo = Val(IIf(IsDBNull(dtrCN("CNO")), "", dtrCN("CNO"))).ToString
 60:             If strNo = "" Then
@@ -27,7 +29,7 @@ Partial Public Class frmForm16
 150:    Else
             'by mysql
 160:        sqlStr = "Select Max(Cast(Replace(CertificateNo,'M-" & Replace(Microsoft.VisualBasic.Left(txtTAN.Text, 3), "'", "''") & "-" & Replace(frmAssesseeIndex.cboFY.Text, "'", "''") & "-' ,'') As Unsigned)) as CNO From TDS_TRACES_Certificate_Info_16  Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & Replace(Microsoft.VisualBasic.Left(txtAY.Text, 4), "'", "''") & "' And FormType='16-Manual'"
-170:        Dim mysqlrdr As MySql.Data.MySqlClient.MySqlDataReader = GetReaderMysql(sqlStr)
+170:        mysqlrdr = GetReaderMysql(sqlStr)
 180:        If mysqlrdr.Read Then
 190:            strNo = Val(IIf(IsDBNull(mysqlrdr("CNO")), "", mysqlrdr("CNO"))).ToString
 200:            If strNo = "" Then
@@ -44,7 +46,9 @@ Partial Public Class frmForm16
 
 290:    End If
 L0:     Exit Sub
-L1:     MsgBox("Error at frmForm16 : GetCertificateNo " & vbCrLf & Err.Description, MsgBoxStyle.Information)
+L1:     If Not dtrCN Is Nothing Then dtrCN.Close()
+        If Not mysqlrdr Is Nothing Then mysqlrdr.Close()
+        MsgBox("Error at frmForm16 : GetCertificateNo " & vbCrLf & Err.Description, MsgBoxStyle.Information)
         Resume L0
     End Sub
     Private Sub btnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNew.Click
