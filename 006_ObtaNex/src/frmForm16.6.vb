@@ -139,8 +139,8 @@ err_Renamed:
             ' fail, and the register stays empty.
             strSQL = strSQL & " Order by Convert(bigint,Replace(CertificateNo,'" & Replace(strCertificatePrefix, "'", "''") & "',''))"
         Else
-            ' On MySQL the stripped remainder is ordered as text, so "10" comes before "9".
-            strSQL = strSQL & " Order by Replace(CertificateNo,'" & Replace(strCertificatePrefix, "'", "''") & "','')"
+            ' On MySQL the stripped remainder is cast to an unsigned number, so "9" comes before "10".
+            strSQL = strSQL & " Order by Cast(Replace(CertificateNo,'" & Replace(strCertificatePrefix, "'", "''") & "','') As Unsigned)"
         End If
 
         Dim dt As New DataTable
@@ -230,7 +230,7 @@ err_Renamed:
             End If
             strSQL = "Select " & _
                          "CertificateNo,Count(*) as AnnexureIIRecords " & _
-                            "From TDS_TRACES_AnnexureI_BIN_Details_16  " & _
+                            "From TDS_TRACES_AnnexureII_TDS_Details_16  " & _
                              "Where AssesseeNo =" & lblAssesseeNo.Text & " " & _
                              "And AY ='" & Replace(Microsoft.VisualBasic.Left(txtAY.Text, 4), "'", "''") & "' " & _
                              "And FormType ='" & strFormType & "' " & _
