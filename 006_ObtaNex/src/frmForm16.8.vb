@@ -149,7 +149,7 @@ Partial Public Class frmForm16
         dtSummary = GetTable(SQL)
         Dim drSummary As DataRow
 
-        If Val(txtAmtPaid1.Text) > 0 Or Val(txtTotalTaxDeducted1.Text) Or Val(txtTotalTaxDeposited1.Text) Then
+        If Val(txtAmtPaid1.Text) > 0 Or Val(txtTotalTaxDeducted1.Text) > 0 Or Val(txtTotalTaxDeposited1.Text) > 0 Then
             drSummary = dtSummary.NewRow
             drSummary("AssesseeNo") = Val(lblAssesseeNo.Text)
             drSummary("AY") = Strings.Left(txtAY.Text, 4)
@@ -164,7 +164,7 @@ Partial Public Class frmForm16
             dtSummary.Rows.Add(drSummary)
         End If
 
-        If Val(txtAmtPaid2.Text) > 0 Or Val(txtTotalTaxDeducted2.Text) Or Val(txtTotalTaxDeposited2.Text) Then
+        If Val(txtAmtPaid2.Text) > 0 Or Val(txtTotalTaxDeducted2.Text) > 0 Or Val(txtTotalTaxDeposited2.Text) > 0 Then
             drSummary = dtSummary.NewRow
             drSummary("AssesseeNo") = Val(lblAssesseeNo.Text)
             drSummary("AY") = Strings.Left(txtAY.Text, 4)
@@ -179,7 +179,7 @@ Partial Public Class frmForm16
             dtSummary.Rows.Add(drSummary)
         End If
 
-        If Val(txtAmtPaid3.Text) > 0 Or Val(txtTotalTaxDeducted3.Text) Or Val(txtTotalTaxDeposited3.Text) Then
+        If Val(txtAmtPaid3.Text) > 0 Or Val(txtTotalTaxDeducted3.Text) > 0 Or Val(txtTotalTaxDeposited3.Text) > 0 Then
             drSummary = dtSummary.NewRow
             drSummary("AssesseeNo") = Val(lblAssesseeNo.Text)
             drSummary("AY") = Strings.Left(txtAY.Text, 4)
@@ -194,7 +194,7 @@ Partial Public Class frmForm16
             dtSummary.Rows.Add(drSummary)
         End If
 
-        If Val(txtAmtPaid4.Text) > 0 Or Val(txtTotalTaxDeducted4.Text) Or Val(txtTotalTaxDeposited4.Text) Then
+        If Val(txtAmtPaid4.Text) > 0 Or Val(txtTotalTaxDeducted4.Text) > 0 Or Val(txtTotalTaxDeposited4.Text) > 0 Then
             drSummary = dtSummary.NewRow
             drSummary("AssesseeNo") = Val(lblAssesseeNo.Text)
             drSummary("AY") = Strings.Left(txtAY.Text, 4)
