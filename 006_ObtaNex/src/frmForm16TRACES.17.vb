@@ -44,9 +44,10 @@ Partial Public Class frmForm16TRACES
     Private Sub btnBrowse12BA_Click(sender As Object, e As EventArgs) Handles btnBrowse12BA.Click
         On Error Resume Next
         Dim objFolder As New FolderBrowserDialog
-        ' A fresh dialog starts with an empty path, so cancelling clears the path box.
-        objFolder.ShowDialog()
-        txt12BAPath.Text = objFolder.SelectedPath
+        ' A fresh dialog starts with an empty path, so only a confirmed choice replaces the path box.
+        If objFolder.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            txt12BAPath.Text = objFolder.SelectedPath
+        End If
 
     End Sub
     Private Sub chkInclude12BA_CheckedChanged(sender As Object, e As EventArgs) Handles chkInclude12BA.CheckedChanged
