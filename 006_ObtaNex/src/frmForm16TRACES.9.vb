@@ -124,11 +124,7 @@ Partial Public Class frmForm16TRACES
             row16BIndDetails("DDOSeqNo") = FVUFields(19)
             row16BIndDetails("TaxDepositedDate") = CDate(Microsoft.VisualBasic.Right(Trim(FVUFields(20)), 2) & "/" & Microsoft.VisualBasic.Mid(Trim(FVUFields(20)), 6, 2) & "/" & Microsoft.VisualBasic.Left(Trim(FVUFields(20)), 4)).ToString("dd-MM-yyyy")
             row16BIndDetails("BookingStatus") = FVUFields(21)
-            If FVUFields(22) = "" Then
-                row16BIndDetails("CertificateNo") = FVUFields(30)
-            Else
-                row16BIndDetails("CertificateNo") = FVUFields(22)
-            End If
+            row16BIndDetails("CertificateNo") = FVUFields(30)
             row16BIndDetails("FormType") = "16"
             row16BIndDetails("DeducteePAN") = FVUFields(1)
             rs16BIndDetails.Rows.Add(row16BIndDetails)
