@@ -135,7 +135,7 @@ Partial Public Class frmForm16TRACESFY1819
             drEmployeeDetails("GrossTotalIncome") = Val(IIf(IsDBNull(drDeductions("GrossTotalIncome")) = True, 0, drDeductions("GrossTotalIncome")))
 
             strQuery = "Delete From TDS_TRACES_Form16New_ChapVIA_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & Microsoft.VisualBasic.Left(txtAY.Text, 4) & "'  And FormType ='" & strFormType & "' And CertificateNo='" & strCertNo & "'"
-            RunSql(strQuery)
+            If i = 0 Then RunSql(strQuery)
             strQueryDeductions = "Select * From TDS_TRACES_Form16New_ChapVIA_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & Microsoft.VisualBasic.Left(txtAY.Text, 4) & "'  And FormType ='" & strFormType & "' And CertificateNo='" & strCertNo & "'"
             Dim dtChapVIADeductions As New System.Data.DataTable
             dtChapVIADeductions = GetTable(strQueryDeductions)
@@ -378,7 +378,7 @@ Partial Public Class frmForm16TRACESFY1819
             Dim dtOtherDeduction10 As New System.Data.DataTable
             Dim drOtherDeduction10 As DataRow
             strQuery = "Delete From TDS_TRACES_Form16New_OtherDeduction10_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & Microsoft.VisualBasic.Left(txtAY.Text, 4) & "'  And FormType ='" & strFormType & "' And CertificateNo='" & strCertNo & "'"
-            RunSql(strQuery)
+            If i = 0 Then RunSql(strQuery)
             strDeductions = "Select * From TDS_TRACES_Form16New_OtherDeduction10_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & Microsoft.VisualBasic.Left(txtAY.Text, 4) & "'  And FormType ='" & strFormType & "' And CertificateNo='" & strCertNo & "'"
             dtOtherDeduction10 = GetTable(strDeductions)
             Dim strTableComputationUnderSec10 As String = "TDS_ComputationUnderSection10Details_" & strLastYearAY.Replace("-", "_")
@@ -452,8 +452,10 @@ Partial Public Class frmForm16TRACESFY1819
                 dtOtherDeduction10.Rows.Add(drOtherDeduction10)
             End If
             UpdateDataSet(strDeductions, dtOtherDeduction10)
-            dtEmployeeDetails.Rows.Add(drEmployeeDetails)
-            UpdateDataSet(strQueryEmpDetails, dtEmployeeDetails)
+            If drEmployeeDetails.RowState = DataRowState.Detached Then
+                dtEmployeeDetails.Rows.Add(drEmployeeDetails)
+                UpdateDataSet(strQueryEmpDetails, dtEmployeeDetails)
+            End If
             UpdateDataSet(strQueryDeductions, dtChapVIADeductions)
 
             i = i + 1
