@@ -231,6 +231,9 @@ Partial Public Class frmForm16TRACESFY1819
         ' PAN read here is later passed to LoadForm16PartB.
         strSqlQry = "Select * From TDS_TRACES_Certificate_Info_16 Where AssesseeNo =" & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(VB.Left(txtAY.Text, 4), "'", "''") & "' And FormType='" & Replace(strFormType, "'", "''") & "' And CertificateNo='" & Replace(txtCertificateNo.Text, "'", "''") & "'"
         DataGateway.CheckDatabaseConnection()
+        txtEmployeeName.Text = ""
+        txtEmployeePAN.Text = ""
+        txtEmployeeAddress.Text = ""
         If Not blnIsMySql Then
             Dim rsCerti As SqlDataReader
             rsCerti = Connect.GetReader(strSqlQry)
