@@ -24,7 +24,8 @@ Partial Public Class frmForm16TRACESFY1819
         ' evaluated.
         If cboCertificateList.SelectedIndex = -1 Or strPAN = "" Then Exit Sub
         Dim strSql As String
-        Dim rsGen As SqlDataReader
+        Dim rsGen As SqlDataReader = Nothing
+        Dim rsGenMysql As MySqlDataReader = Nothing
         Dim J As Integer
         ' Quotes are doubled because these values are spliced into single-quoted literals in the
         ' SQL text. A lone apostrophe would otherwise end the literal early.
@@ -64,6 +65,7 @@ Partial Public Class frmForm16TRACESFY1819
         Else
             Dim rsAgMysql As MySqlDataReader
             rsAgMysql = GetReaderMysql(strSql)
+            rsGenMysql = rsAgMysql
             J = 0
             While rsAgMysql.Read()
                 If J >= sprSection10_Sheet1.RowCount - 1 Then sprSection10_Sheet1.RowCount = sprSection10_Sheet1.RowCount + 1
@@ -165,6 +167,7 @@ Partial Public Class frmForm16TRACESFY1819
         Else
             Dim rsAgMysql As MySqlDataReader
             rsAgMysql = GetReaderMysql(strSql)
+            rsGenMysql = rsAgMysql
             ' Mirrors the SQL Server branch above field for field, including the 150000 cap.
             ' Changes to one need to be made in both.
             If rsAgMysql.Read Then
@@ -265,6 +268,7 @@ Partial Public Class frmForm16TRACESFY1819
         Else
             Dim rsAgMysql As MySqlDataReader
             rsAgMysql = GetReaderMysql(strSql)
+            rsGenMysql = rsAgMysql
             J = 0
             While rsAgMysql.Read()
                 ' Same growth rule as the section 10 grid, keeping one blank row after the last
@@ -283,6 +287,8 @@ Partial Public Class frmForm16TRACESFY1819
 sub_exit:
         Exit Sub
 err_Renamed:
+        If Not rsGen Is Nothing AndAlso Not rsGen.IsClosed Then rsGen.Close()
+        If Not rsGenMysql Is Nothing AndAlso Not rsGenMysql.IsClosed Then rsGenMysql.Close()
         ' The message names the form and method so the user can report where the load stopped.
         ' Err.Description carries the driver's or the grid's message.
         MsgBox("Error at frmForm16TRACESFY1819 : LoadForm16PartB " & vbCrLf & Err.Description, MsgBoxStyle.Information)
