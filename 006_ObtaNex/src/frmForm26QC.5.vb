@@ -388,6 +388,7 @@ err_Renamed:
         btnSave.Enabled = True
         MsgBox("Data Saved Successfully")
 Err_Exit:
+        btnSave.Enabled = True
         Exit Sub
 Err_Renamed:
         MsgBox("Error at frmForm26QC: btnSave_Click " & vbCrLf _
