@@ -4,6 +4,8 @@ Imports CrystalDecisions.CrystalReports.Engine
 Partial Public Class frmForm26QD
     Inherits System.Windows.Forms.Form
 
+    Private blnSaveFailed As Boolean
+
     Private Sub Populate26QD()
 
         ' Every later SetCrText and report-object call is allowed to fail silently. A missing
@@ -175,8 +177,8 @@ Partial Public Class frmForm26QD
         Call SaveForm26QD()
         btnSave.Enabled = True
         ' SaveForm26QD shows its own error box and does not rethrow, so this message appears
-        ' whenever the call returns.
-        MsgBox("Data Saved Successfully")
+        ' only when the save did not fail.
+        If Not blnSaveFailed Then MsgBox("Data Saved Successfully")
     End Sub
 
     Private Sub CheckForm26QDTable()
@@ -269,6 +271,7 @@ L1:
         ' An error at any step jumps to L1 and skips every later step. Deletes and updates already
         ' run stay in place, so the main row can exist without its detail rows.
         On Error GoTo L1
+        blnSaveFailed = False
         Dim dtbADV As DataTable
         Dim drADV As DataRow
         Dim strsql As String
@@ -377,6 +380,7 @@ L0:
         Exit Sub
 L1:
         MsgBox("Error at frmForm26QD : SaveForm26QD " & vbCrLf & Err.Description, vbInformation)
+        blnSaveFailed = True
         Resume L0
     End Sub
     Private Sub ClearForm()
