@@ -120,7 +120,7 @@ L1:
 
         ' The print title is built from the assessee name, the financial year and the selected
         ' month.
-        PrintSpreadSheet(sprPaymentDetails, strAssesseeName & "- Form No. 26QC - Details of Payment /" & lblFY.Text & "/" & cboMonth.Text, "TaxPro e-TDS")
+        PrintSpreadSheet(sprPaymentDetails, strAssesseeName & "- Form No. 26QD - Details of Payment /" & lblFY.Text & "/" & cboMonth.Text, "TaxPro e-TDS")
     End Sub
 
     Private Sub btnClose_MouseHover(sender As System.Object, e As System.EventArgs) Handles btnClose.MouseHover
@@ -253,6 +253,7 @@ L1:
         End If
 
         Dim driver As New DriverForAutomation(strWebbrowser)
+        Try
         driver.Navigate("https://onlineservices.tin.egov-nsdl.com/etaxnew/tdsnontds.jsp")
 
         ' This waits for the portal page to load. An empty driver URL ends the sub without filling
@@ -359,7 +360,7 @@ L1:
         End If
         '------
         ' Select "Total"
-        Dim lngValue As Double = txtTotalAmtPaid.Text
+        Dim lngValue As Double = Val(txtTotalAmtPaid.Text)
         Dim lngSelect As Double
 
         '-----
@@ -413,9 +414,10 @@ L1:
         ' enter the fees value in the fees box
         driver.PerformXPathSendKey("//*[@id='div_fee_error']/div/input", txtFee.Text)
 
-        ' The driver is released only at the end of a full pass. The early exits above leave it as
-        ' it is.
-        driver.DisposeForDriver(strWebbrowser)
+        ' The driver is released when the sub ends, including the early exits above.
+        Finally
+            driver.DisposeForDriver(strWebbrowser)
+        End Try
 
     End Sub
 
