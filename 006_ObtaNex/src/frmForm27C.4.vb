@@ -6,6 +6,8 @@ Imports System.Security.AccessControl
 Partial Public Class frmForm27C
     Inherits System.Windows.Forms.Form
 
+    Private blnSaveFailed As Boolean
+
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
         Dim Margins As PageMargins
         On Error GoTo ErrPart
@@ -132,6 +134,10 @@ ErrPart:
             AddUpdateMargin("Form27C", Val(txtLeft.Text), Val(txtTop.Text))
         End If
 
+        If Not Report.ReportToView Is Nothing Then
+            Report.ReportToView.Close()
+            Report.ReportToView.Dispose()
+        End If
         Report.ReportToView = Nothing
         Report.ReportToView = New ReportDocument
         Report.ReportToView.Load(Application.StartupPath & "\Reports\Form27C.rpt", OpenReportMethod.OpenReportByDefault)
@@ -156,6 +162,7 @@ ErrPart:
         On Error GoTo ErrPart
         ' Disabled during the save so a second click cannot start another save.
         btnSave.Enabled = False
+        blnSaveFailed = False
         SaveForm27C()
         ' An empty or -1 ID marks a record that was not saved before. The saved list is refilled
         ' and its last item selected.
@@ -164,7 +171,8 @@ ErrPart:
             cbo27CSaved.SelectedIndex = cbo27CSaved.Items.Count - 1
         End If
         btnSave.Enabled = True
-        MsgBox("Data Saved Successfully", MsgBoxStyle.OkOnly)
+        ' SaveForm27C shows its own error box and sets blnSaveFailed instead of raising the error.
+        If Not blnSaveFailed Then MsgBox("Data Saved Successfully", MsgBoxStyle.OkOnly)
 ExitPart:
         ' ExitPart runs on both the success and the error path, so the button is always
         ' re-enabled.
@@ -260,7 +268,8 @@ ErrPart:
 ExitPart:
         Exit Sub
 ErrPart:
-        MsgBox("Error at frmForm27C:SaveForm27C", +vbCrLf + Err.Description, MsgBoxStyle.Information)
+        MsgBox("Error at frmForm27C:SaveForm27C" & vbCrLf & Err.Description, MsgBoxStyle.Information)
+        blnSaveFailed = True
         Resume ExitPart
     End Sub
     Private Sub txtAY_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtAY.GotFocus
