@@ -23,11 +23,11 @@ Partial Public Class frmForm27C
         ' loading do not overwrite the form.
         If blnLoadList = True Then Exit Sub
         If cboApplicantFrom.SelectedIndex = 0 Then
-            If cboApplicantFrom.Items(cboApplicantFrom.SelectedIndex).ToString = "" Then
+            If cboApplicant.Items(cboApplicant.SelectedIndex).ToString = "" Then
                 Exit Sub
             End If
             ' Doubling single quotes keeps the PAN inside the SQL string literal.
-            Str = "Select * From TDS_DeducteeDetails Where PAN ='" & cboApplicantFrom.Items(cboApplicantFrom.SelectedIndex)(0).ToString.Replace("'", "''") & "'"
+            Str = "Select * From TDS_DeducteeDetails Where PAN ='" & cboApplicant.Items(cboApplicant.SelectedIndex)(0).ToString.Replace("'", "''") & "'"
             Dim dt As DataTable = Connect.GetTable(Str)
             If dt.Rows.Count > 0 Then
                 txtBuyerPAN.Text = IIf(IsDBNull(dt.Rows(0).Item("PAN")) = True, "", dt.Rows(0).Item("PAN"))
@@ -188,7 +188,7 @@ L1:
         ' single quotes doubled.
         Str = "Select ID,txtBuyerName as Name From TDS_Form27C where AssesseeNo=" & lblAssesseeNo.Text & " And FY='" & lblFY.Text.Replace("'", "''") & "' Order By ID"
         dt = Connect.GetTable(Str)
-        ' With no rows, DataSource is left as it was, so the combo keeps whatever list it already
+        ' With no rows, the empty table is bound, so the combo drops whatever list it already
         ' had.
         If dt.Rows.Count > 0 Then
             cbo27CSaved.DisplayMember = "Name"
@@ -197,6 +197,8 @@ L1:
             ' No saved declaration is selected after binding, so none is shown until the user
             ' picks one.
             cbo27CSaved.SelectedIndex = -1
+        Else
+            cbo27CSaved.DataSource = dt
         End If
 L0:
         ' Resume L0 also arrives here, so blnLoadList is reset even after an error. Otherwise
