@@ -360,7 +360,7 @@ PROC_ERR:
                 "'Quarter-" & SqlSafeText(Strings.Right(cboQuarter.Text, 1)) & "' " &
                 "And CertificateID =" & CLng(Val(lblCertificateID.Text)) &
                 " And DateOfDeposit IS Not NULL " &
-                "Order By str_to_date('DateOfDeposit','%d/%m/%YYYY')"
+                "Order By str_to_date(DateOfDeposit,'%d/%m/%Y')"
         End If
         TblAnx = GetTable(SqlStr)
         X = 0
@@ -418,7 +418,7 @@ PROC_ERR:
                 "'Quarter-" & SqlSafeText(Strings.Right(cboQuarter.Text, 1)) & "' " &
                 "And CertificateID =" & CLng(Val(lblCertificateID.Text)) &
                 " And DateOfPayment IS Not NULL " &
-                "Order By str_to_date(DateOfPayment,'%d/%m/%YYYY')"
+                "Order By str_to_date(DateOfPayment,'%d/%m/%Y')"
         End If
         TblAnx = GetTable(SqlStr)
         X = 0
