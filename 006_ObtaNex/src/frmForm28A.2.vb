@@ -34,6 +34,10 @@ On Error GoTo Err_Handler
 
         ' A fresh ReportDocument is built for every preview, so values from an earlier preview are
         ' not carried over.
+        If ReportToView IsNot Nothing Then
+            ReportToView.Close()
+            ReportToView.Dispose()
+        End If
         ReportToView = Nothing
         ReportToView = New ReportDocument
 
@@ -170,12 +174,12 @@ Err_Handler:
         SetCrText(ReportToView, "txtTaxPaid", txtTaxPaid.Text)
         SetCrText(ReportToView, "txtBalancePayable", txtBalancePayable.Text)
         SetCrText(ReportToView, "txtPlace", txtPlace.Text)
-        ' A non-date here clears the form's date box rather than printing a blank, and txtDate1
-        ' keeps the report's own value. The same text was already sent unchecked to txtDate above.
+        ' A date that is not a valid date prints blank in txtDate1. The same text was already sent
+        ' unchecked to txtDate above.
         If IsDate(txtDate.Text) = True Then
             SetCrText(ReportToView, "txtDate1", txtDate.Text)
         Else
-            txtDate.Text = ""
+            SetCrText(ReportToView, "txtDate1", "")
         End If
 
     End Sub
@@ -338,11 +342,11 @@ Err_Handler:
         ' Errors inside checkForm28ATable are shown there and swallowed, so the delete and insert
         ' below still run.
         Call checkForm28ATable()
-        strSQL = "delete From TDS_Form28A Where AssesseeNo = " & lnAssesseeNo.ToString & "" : RunSql(strSQL)
 
-        ' Runs after the delete, so this returns no rows. It is only used to get the column schema
+        ' The stored rows are cleared from the table, so it is only used to get the column schema
         ' for NewRow.
         strSQL = "Select * From TDS_Form28A Where AssesseeNo = " & lnAssesseeNo.ToString & "" : dstable = GetTable(strSQL)
+        dstable.Clear()
 
         drRowSelected = dstable.NewRow()
         drRowSelected.Item("AssesseeNo") = lnAssesseeNo.ToString
@@ -396,6 +400,7 @@ Err_Handler:
         drRowSelected.Item("reason") = Me.txtReason.Text
         dstable.Rows.Add(drRowSelected)
 
+        RunSql("delete From TDS_Form28A Where AssesseeNo = " & lnAssesseeNo.ToString & "")
         UpdateDataSet(strSQL, dstable)
 
     Exit_Err:
