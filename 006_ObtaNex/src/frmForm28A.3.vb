@@ -17,10 +17,15 @@ Partial Public Class frmForm28A
         DataGateway.CheckDatabaseConnection()
         checkForm28AShareIncomeTable()
 
+        Dim DtBackup As New DataTable
+        lsSQL = "Select * From TDS_Form28AShareIncome Where AssesseeNo = " & GalreRen_TDS.lnAssesseeNo.ToString & " And AY ='" & cboAssessmentYear.Text.Replace("'", "''") & "'"
+        DtBackup = Connect.GetTable(lsSQL)
+
         ' The delete has to run before the select below, so the select returns an empty table with
         ' the right columns and every grid row is inserted as a new row.
         lsSQL = "delete From TDS_Form28AShareIncome Where AssesseeNo = " & GalreRen_TDS.lnAssesseeNo.ToString & " And AY ='" & cboAssessmentYear.Text.Replace("'", "''") & "'"
         Connect.RunSql(lsSQL)
+        lbValue = True
 
         lsSQL = "Select * From TDS_Form28AShareIncome Where AssesseeNo = " & GalreRen_TDS.lnAssesseeNo.ToString & " And AY ='" & cboAssessmentYear.Text.Replace("'", "''") & "'"
         DtSource = Connect.GetTable(lsSQL)
@@ -50,7 +55,16 @@ ErrExit:
         Exit Sub
 ErrHand:
         MsgBox("Error at frmForm28A : SaveForm28AShareIncome " & vbCrLf & Err.Description, MsgBoxStyle.Information)
+        If lbValue Then Resume RestoreRows
         Resume ErrExit
+RestoreRows:
+        ' Puts back the rows read before the delete, so the stored rows stay as they were.
+        On Error Resume Next
+        Connect.RunSql("delete From TDS_Form28AShareIncome Where AssesseeNo = " & GalreRen_TDS.lnAssesseeNo.ToString & " And AY ='" & cboAssessmentYear.Text.Replace("'", "''") & "'")
+        For Each Dr In DtBackup.Rows
+            Dr.SetAdded()
+        Next
+        Connect.UpdateDataSet("Select * From TDS_Form28AShareIncome Where AssesseeNo = " & GalreRen_TDS.lnAssesseeNo.ToString & " And AY ='" & cboAssessmentYear.Text.Replace("'", "''") & "'", DtBackup)
     End Sub
 
     ''' <summary>
@@ -69,8 +83,13 @@ ErrHand:
         DataGateway.CheckDatabaseConnection()
         checkForm28APGTable()
 
+        Dim DtBackup As New DataTable
+        lsSQL = "Select * From TDS_Form28APG Where AssesseeNo = " & GalreRen_TDS.lnAssesseeNo.ToString & " And AY ='" & cboAssessmentYear.Text.Replace("'", "''") & "'"
+        DtBackup = Connect.GetTable(lsSQL)
+
         lsSQL = "delete From TDS_Form28APG Where AssesseeNo = " & GalreRen_TDS.lnAssesseeNo.ToString & " And AY ='" & cboAssessmentYear.Text.Replace("'", "''") & "'"
         Connect.RunSql(lsSQL)
+        lbValue = True
 
         lsSQL = "Select * From TDS_Form28APG Where AssesseeNo = " & GalreRen_TDS.lnAssesseeNo.ToString & " And AY ='" & cboAssessmentYear.Text.Replace("'", "''") & "'"
         DtSource = Connect.GetTable(lsSQL)
@@ -94,7 +113,16 @@ ErrExit:
         Exit Sub
 ErrHand:
         MsgBox("Error at frmForm28A : SaveForm28APG " & vbCrLf & Err.Description, MsgBoxStyle.Information)
+        If lbValue Then Resume RestoreRows
         Resume ErrExit
+RestoreRows:
+        ' Puts back the rows read before the delete, so the stored rows stay as they were.
+        On Error Resume Next
+        Connect.RunSql("delete From TDS_Form28APG Where AssesseeNo = " & GalreRen_TDS.lnAssesseeNo.ToString & " And AY ='" & cboAssessmentYear.Text.Replace("'", "''") & "'")
+        For Each Dr In DtBackup.Rows
+            Dr.SetAdded()
+        Next
+        Connect.UpdateDataSet("Select * From TDS_Form28APG Where AssesseeNo = " & GalreRen_TDS.lnAssesseeNo.ToString & " And AY ='" & cboAssessmentYear.Text.Replace("'", "''") & "'", DtBackup)
     End Sub
 
     ''' <summary>
