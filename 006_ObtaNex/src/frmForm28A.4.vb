@@ -135,6 +135,9 @@ PROC_ERR:
         txtIncomeReliefAmt.Text = ""
         txtNetPayableAmt.Text = ""
         txtTaxPaid.Text = ""
+        txtTotalABC.Text = ""
+        txtTotalOtherIncome.Text = ""
+        txtBalancePayable.Text = ""
         txtCase.Text = strAssesseeName
         txtPlace.Text = frmAssesseeIndex.txtCity.Text
         ' Day, month and four-digit year with zero padding, matching the "__/__/____" mask. Day 5
