@@ -153,6 +153,7 @@ Partial Public Class frmForm28A
 L0:
         Exit Sub
 L1:
+        btnSave.Enabled = True
         MsgBox("Error at frmForm28A : btnSave_Click " & vbCrLf & Err.Description, MsgBoxStyle.Information)
         Resume L0
     End Sub
