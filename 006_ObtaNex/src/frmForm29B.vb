@@ -296,7 +296,7 @@ L1:
         ' when empty.
         If frmAssesseeIndex.txtFlat.Text <> "" Then txtAddress1.Text = txtAddress1.Text & frmAssesseeIndex.txtFlat.Text & ", "
         If frmAssesseeIndex.txtPremises.Text <> "" Then txtAddress1.Text = txtAddress1.Text & frmAssesseeIndex.txtPremises.Text & ", "
-        If frmAssesseeIndex.txtRoad.Text <> "" Then txtAddress1.Text = txtAddress1.Text & frmAssesseeIndex.txtRoad.Text
+        If frmAssesseeIndex.txtRoad.Text <> "" Then txtAddress1.Text = txtAddress1.Text & frmAssesseeIndex.txtRoad.Text & ", "
         If frmAssesseeIndex.txtArea.Text <> "" Then txtAddress1.Text = txtAddress1.Text & frmAssesseeIndex.txtArea.Text & ", "
         If frmAssesseeIndex.txtCity.Text <> "" Then txtAddress1.Text = txtAddress1.Text & frmAssesseeIndex.txtCity.Text & ", "
         If frmAssesseeIndex.txtDistrict.Text <> "" Then txtAddress1.Text = txtAddress1.Text & frmAssesseeIndex.txtDistrict.Text & ", "
@@ -451,6 +451,7 @@ L1:
             txtTaxPayable.Text = IIf(IsDBNull(row29B.Item("TaxPayeble")) = True, "", row29B.Item("TaxPayeble"))
             txtForName.Text = IIf(IsDBNull(row29B.Item("ForName")) = True, "", row29B.Item("ForName"))
             txtCA.Text = IIf(IsDBNull(row29B.Item("CA")) = True, "", row29B.Item("CA"))
+            cmbName.Text = IIf(IsDBNull(row29B.Item("cmbName")) = True, "", row29B.Item("cmbName"))
             mskDate.Text = IIf(IsDBNull(row29B.Item("FormDate")) = True, "", row29B.Item("FormDate"))
             txtAssesseeName.Text = IIf(IsDBNull(row29B.Item("AssesseeName")) = True, "", row29B.Item("AssesseeName"))
             txtAssesseeAddr1.Text = IIf(IsDBNull(row29B.Item("AssesseeAdd1")) = True, "", row29B.Item("AssesseeAdd1"))
