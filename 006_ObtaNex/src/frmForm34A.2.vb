@@ -1,6 +1,8 @@
 Partial Public Class frmForm34A
     Inherits System.Windows.Forms.Form
 
+    Private bSaveForm34AFailed As Boolean
+
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         ' Each save routine shown here traps its own errors, shows a message and returns normally,
         ' so this handler only catches errors raised outside them.
@@ -8,6 +10,7 @@ Partial Public Class frmForm34A
         ' The main application row is saved first, then the two grid tables for the same assessee
         ' and financial year.
         SaveForm34A()
+        If bSaveForm34AFailed Then Exit Sub
         SaveForm34AsprPerticular6()
         SaveForm34AsprPerticular9()
         MsgBox("Data Saved Successfully")
@@ -19,6 +22,7 @@ L1:
     End Sub
 
     Private Sub SaveForm34A()
+        bSaveForm34AFailed = False
         On Error GoTo L1
         Dim sSQL As String
         Dim dt As New DataTable
@@ -93,11 +97,13 @@ L1:
         ' NewRow does not add the row to the table, so the count is still 0 here for a new
         ' application, and only that row is appended. An existing row was edited in place.
         If dt.Rows.Count = 0 Then dt.Rows.Add(dr)
-        Connect.UpdateDataSet(sSQL, dt)
+        ' UpdateDataSet reports its own error and returns False; the save then counts as failed.
+        If Not Connect.UpdateDataSet(sSQL, dt) Then bSaveForm34AFailed = True
 L0:
         Exit Sub
 L1:
         MsgBox("Error at frmForm34A:SaveForm34A" & vbCrLf & Err.Description, MsgBoxStyle.Information)
+        bSaveForm34AFailed = True
         Resume L0
     End Sub
 
