@@ -94,6 +94,10 @@ Err_Renamed:
         End If
         ' A new ReportDocument is created on every click, so values from an earlier preview or
         ' print do not carry over.
+        If Not Report.ReportToView Is Nothing Then
+            Report.ReportToView.Close()
+            Report.ReportToView.Dispose()
+        End If
         Report.ReportToView = Nothing
         Report.ReportToView = New CrystalDecisions.CrystalReports.Engine.ReportDocument
         Report.ReportToView.Load(Application.StartupPath & "\Reports\Form34A.rpt")
@@ -141,9 +145,8 @@ Err_Renamed:
 
         Dim pages As CrystalDecisions.Shared.PageMargins
         If blnMarginChange = True Then
-            ' The margin is saved under an empty report name here. Preview saves under "Form34A",
-            ' and Load reads "Form34A".
-            Report.AddUpdateMargin("", Val(txtLeft.Text), Val(txtTop.Text))
+            ' The margin is saved under "Form34A", as in preview, and Load reads "Form34A".
+            Report.AddUpdateMargin("Form34A", Val(txtLeft.Text), Val(txtTop.Text))
         End If
         Report.ReportToView = Nothing
         Report.ReportToView = New CrystalDecisions.CrystalReports.Engine.ReportDocument
