@@ -9,6 +9,8 @@ Public Class frmForm35
     ''' whether to store the margins.
     ''' </summary>
     Dim blnMarginChange As Boolean
+    ' True only when the last SaveForm35 call stored its row.
+    Dim blnSaved As Boolean
     Private Sub cmdPreview_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreview.Click
         On Error GoTo L1
         ' Licensed copies of the Standard product cannot preview or print; the message ends the
@@ -65,7 +67,7 @@ L1:
         Dim dtForm35 As New DataTable
         Dim strQuery As String
 
-        strQuery = "SELECT * From TDS_Form35  Form_No_35 WHERE AssesseeNo =" & Val(lblAssesseeNo.Text) & " "
+        strQuery = "SELECT * From TDS_Form35  Form_No_35 WHERE AssesseeNo =" & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
 
         dtForm35 = GetTable(strQuery)
         Report.ReportToView.SetDataSource(dtForm35)
@@ -173,6 +175,7 @@ L1:
         ' Writes the form's values as the single row for this assessee and the year shown in the
         ' combo.
         On Error GoTo L1
+        blnSaved = False
         Dim strQuery As String
         Dim dtForm35 As New DataTable
         Dim drwForm35 As DataRow
@@ -234,7 +237,8 @@ L1:
         drwForm35.Item("VerificationStatus") = txtVerificationStatus.Text
 
         dtForm35.Rows.Add(drwForm35)
-        UpdateDataSet(strQuery, dtForm35)
+        ' UpdateDataSet reports its own error and returns False when the row was not stored.
+        blnSaved = UpdateDataSet(strQuery, dtForm35)
 L0:
         Exit Sub
 L1:
@@ -499,7 +503,7 @@ L1:
         btnSave.Enabled = False
         SaveForm35()
         btnSave.Enabled = True
-        MsgBox("Data Saved Successfully")
+        If blnSaved Then MsgBox("Data Saved Successfully")
     End Sub
 
     Private Sub btnPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPrint.Click
