@@ -206,6 +206,10 @@ L1:
             AddUpdateMargin("Form36New", Val(txtLeft.Text), Val(txtTop.Text))
         End If
 
+        If ReportToView IsNot Nothing Then
+            ReportToView.Close()
+            ReportToView.Dispose()
+        End If
         ReportToView = Nothing
         ReportToView = New CrystalDecisions.CrystalReports.Engine.ReportDocument
         ReportToView.Load(Application.StartupPath & "\Reports\Form36New.rpt", CrystalDecisions.Shared.OpenReportMethod.OpenReportByDefault)
