@@ -40,14 +40,13 @@ Partial Friend Class frmForm49A
             ' part. For example, "A B C D" gives "A", "B" and "C D". The first word goes to the
             ' father's last-name box.
             strName = Split(frmAssesseeIndex.txtFatherName.Text, " ", 3, CompareMethod.Text)
-            ' With fewer than three words the array is shorter, so the missing indexes raise
-            ' errors that are skipped. Those boxes keep their previous text. The skipping stays
-            ' active for the rest of this procedure, so any later error is also passed over
-            ' silently.
+            ' With fewer than three words the array is shorter, so the boxes for the missing
+            ' parts are cleared. Error skipping is turned on here and stays active for the rest
+            ' of this procedure, so any later error is passed over silently.
             On Error Resume Next
             txtFatherLastName.Text = strName(0)
-            txtFatherFirstName.Text = strName(1)
-            txtFatherMiddleName.Text = strName(2)
+            txtFatherFirstName.Text = If(UBound(strName) >= 1, strName(1), "")
+            txtFatherMiddleName.Text = If(UBound(strName) >= 2, strName(2), "")
             txtAdharCardNumber.Text = frmAssesseeIndex.txtAadhaarNo.Text
         Else
             txtName.Text = strAssesseeName
