@@ -771,5 +771,6 @@ errHandler:
         cb.EndText()
         _doc.Close()
         _outStream.Close()
+        reader.Close()
     End Sub
 End Class
