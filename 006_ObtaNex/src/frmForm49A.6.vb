@@ -575,6 +575,7 @@ L1:
         Dim sourceDocument As Document = Nothing
         Dim pdfCopyProvider As PdfCopy = Nothing
         Dim importedPage As PdfImportedPage = Nothing
+        Dim mergeStream As System.IO.FileStream = Nothing
         On Error GoTo L1
         If Not System.IO.Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1") Then System.IO.Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1")
 
@@ -583,14 +584,15 @@ L1:
         Dim mergeFile As String = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1\Form49A_NSDL-F.pdf"
 
         formPDF = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1\Form49A_NSDL-1.pdf"
-        ' A missing part 1 raises an error here. The message is shown and Resume L0 leaves before
+        ' A missing part 1 raises an error here. The message is shown and Resume L2 leaves before
         ' the merged file is created.
         reader = New PdfReader(formPDF)
         totPages = reader.NumberOfPages
 
         ' The merged document starts with the page size of part 1's first page.
         sourceDocument = New Document(reader.GetPageSizeWithRotation(1))
-        pdfCopyProvider = New PdfCopy(sourceDocument, New System.IO.FileStream(mergeFile, System.IO.FileMode.Create))
+        mergeStream = New System.IO.FileStream(mergeFile, System.IO.FileMode.Create)
+        pdfCopyProvider = New PdfCopy(sourceDocument, mergeStream)
         sourceDocument.Open()
 
         For pdfNumber = 1 To totPages
@@ -633,8 +635,13 @@ L0:
         Exit Sub
 L1:
         MsgBox("ExtractAndMergeForm : " & Err.Description)
-        ' Resume L0 clears the error and leaves through the common exit.
-        Resume L0
+        ' Resume L2 clears the error and releases whatever was opened before leaving.
+        Resume L2
+L2:
+        On Error Resume Next
+        If sourceDocument IsNot Nothing Then sourceDocument.Close()
+        If reader IsNot Nothing Then reader.Close()
+        If mergeStream IsNot Nothing Then mergeStream.Close()
     End Sub
 
     Private Sub btnPreview_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnPreview.Click
