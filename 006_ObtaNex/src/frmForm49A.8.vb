@@ -17,6 +17,8 @@ Partial Friend Class frmForm49A
         ' Val reads only the leading number in the label, so "25" gives 25, "12abc" gives 12, and
         ' an empty label gives 0. In every case the key is numeric.
         Dim strSql As String = "Select * From TDS_Form_No_49A_Annexure Where ID49A=" & Val(lblID.Text)
+        Dim sqlRdr As SqlDataReader = Nothing
+        Dim mySqlRdr As MySqlDataReader = Nothing
 
         ' The connection is checked before blnIsMySql picks the provider, so both branches start
         ' from the same state.
@@ -26,6 +28,7 @@ Partial Friend Class frmForm49A
         If Not GalreRen_TDS.blnIsMySql Then
             Dim sdr As SqlDataReader
             sdr = Connect.GetReader(strSql)
+            sqlRdr = sdr
 
             ' Only the first row is read. Any further rows with the same ID49A are ignored.
             If sdr.Read() Then
@@ -111,6 +114,7 @@ Partial Friend Class frmForm49A
             ' The same column names must exist in both databases.
             Dim sdr As MySqlDataReader
             sdr = Connect.GetReaderMysql(strSql)
+            mySqlRdr = sdr
 
             If sdr.Read() Then
                 txtAVerName.Text = IIf(IsDBNull(sdr("AVerName")) = True, "", sdr("AVerName"))
@@ -185,6 +189,8 @@ L0:
 L1:
         ' The message names the form and method, then gives the underlying error text. It uses the
         ' Information style, and afterwards the method simply returns.
+        If sqlRdr IsNot Nothing AndAlso Not sqlRdr.IsClosed Then sqlRdr.Close()
+        If mySqlRdr IsNot Nothing AndAlso Not mySqlRdr.IsClosed Then mySqlRdr.Close()
         MsgBox("Error at frmForm49A : LoadAnnexure " & vbCrLf & Err.Description, MsgBoxStyle.Information)
         ' Resume clears the pending error before leaving, so the error does not carry over to the
         ' caller.
