@@ -540,6 +540,7 @@ ErrorHandler:
         ReportToView.PrintOptions.PaperSize = PaperSize.PaperA4
         ' The margin boxes are in millimetres; 56.7 is about the number of twips in a millimetre,
         ' the unit PageMargins uses, so 10 mm gives 567 twips.
+        crMargins = ReportToView.PrintOptions.PageMargins
         crMargins.leftMargin = Val(txtLeft.Text) * 56.7
         crMargins.topMargin = Val(txtTop.Text) * 56.7
 
