@@ -43,7 +43,7 @@ Public Class frmForm60
             txtAdd.Text = txtAdd.Text & frmAssesseeIndex.txtFlat.Text & ", "
         End If
         txtAdd.Text = txtAdd.Text & frmAssesseeIndex.txtPremises.Text
-        If txtAdd.Text <> "" Then
+        If txtAdd.Text <> "" AndAlso Not txtAdd.Text.EndsWith(", ") Then
             txtAdd.Text = txtAdd.Text & ", "
         End If
         txtAdd.Text = txtAdd.Text & frmAssesseeIndex.txtCity.Text & ", " & frmAssesseeIndex.txtDistrict.Text
