@@ -20,7 +20,7 @@ Public Class frmForm61
             txtAdd.Text = txtAdd.Text & frmAssesseeIndex.txtFlat.Text & ", "
         End If
         txtAdd.Text = txtAdd.Text & frmAssesseeIndex.txtPremises.Text
-        If txtAdd.Text <> "" Then
+        If txtAdd.Text <> "" AndAlso Not txtAdd.Text.EndsWith(", ") Then
             txtAdd.Text = txtAdd.Text & ", "
         End If
         txtAdd.Text = txtAdd.Text & frmAssesseeIndex.txtCity.Text
