@@ -66,4 +66,28 @@ Public Class Form13Tests
         Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error"))
         CloseForm("frmForm13")
     End Sub
+
+    ' Point V (returns not filed) typed for one year and saved does not stay on the grid for a year
+    ' with nothing stored, nor is it saved under that year; the section names in column 0 stay.
+    <Fact>
+    Public Sub Form13_PointVOfOneYearIsNotShownOrSavedForAnother()
+        Dim no = TheAssessee()
+        Dim f = OpenByMenu("Form13ToolStripMenuItem_Click", "frmForm13")
+        Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprPointV_Sheet1")
+        Dim other = ""
+        Ui.Run(Sub()
+                   sheet.Cells(0, 1).Text = "Q1 PV13"
+                   sheet.Cells(0, 3).Text = "Not filed"
+                   Press(f, "btnSave")
+                   Dim years = Field(Of ComboBox)(f, "cboAssessmentYear")
+                   years.SelectedIndex = If(years.SelectedIndex = 0, 1, 0)
+                   other = years.Text
+                   Assert.Equal("", sheet.Cells(0, 1).Text)
+                   Assert.Equal("Section 139", sheet.Cells(0, 0).Text)
+                   Press(f, "btnSave")
+               End Sub)
+        Assert.Equal(0, CInt(Sql("Select Count(*) From TDS_Form13SprVDetails Where AssesseeNo=" & no & " And AY='" & other & "' And AYQuarter='Q1 PV13'")))
+        Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error"))
+        CloseForm("frmForm13")
+    End Sub
 End Class
