@@ -55,6 +55,21 @@ Public Class StaticFormTests
         Assert.True(Ui.Run(Function() f.MdiParent Is DefaultForm("MDIParent1")))
         CloseForm("frmForm36")
     End Sub
+
+    ' The accountant's name typed in the Form 10CCC name list is the one saved.
+    <Fact>
+    Public Sub Form10CCC_NameInTheListIsSaved()
+        Dim no = TheAssessee()
+        Dim ca = "CA " & DateTime.Now.Ticks
+        Dim f = OpenByMenu("Form10CCCToolStripMenuItem_Click", "frmForm10CCC")
+        Ui.Run(Sub()
+                   SetText(f, "cboCAName", ca)
+                   Press(f, "btnSave")
+               End Sub)
+        Assert.Equal({"Data Saved Successfully"}, Ui.Messages)
+        Assert.Equal(ca, CStr(Sql("Select CAName From TDS_Form10CCC Where AssesseeNo=" & no)))
+        CloseForm("frmForm10CCC")
+    End Sub
 End Class
 
 ' Form 61, the half-yearly statement of the Form 60 declarations received, from the Forms
