@@ -45,6 +45,27 @@ Public Class EtdsReportTests
         Assert.Equal("AAAPS1234S,SUPPLIER ONE,26Q,Q1,Original,194C,,80000.00,7500.00", report(0))
         Assert.Contains(report, Function(r) r.Contains("Total") AndAlso r.EndsWith("80000.00,7500.00"))
     End Sub
+
+    ' The assessee report lists each assessee with the person responsible saved in the client list.
+    <Fact>
+    Public Sub AssesseeReport_ShowsThePersonResponsible()
+        Dim no = NewAssessee()
+        Dim pr = "PR " & (DateTime.Now.Ticks Mod 100000).ToString()
+        Ui.Run(Sub()
+                   Click(List(), "btnModify_Click")
+                   Field(Of Control)(List(), "txtPRNAme").Text = pr
+                   Click(List(), "btnSave_Click")
+               End Sub)
+        Ui.Run(Sub() Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "ReportsToolStripMenuItem").PerformClick())
+        Dim f = OpenForm("frmETDSReport")
+        Dim shown = Ui.Run(Function()
+                               Field(Of RadioButton)(f, "radAssesseeReport").Checked = False
+                               Field(Of RadioButton)(f, "radAssesseeReport").Checked = True
+                               Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprAssesseeReport_Sheet1")
+                               Return Enumerable.Range(0, sheet.RowCount).Where(Function(r) sheet.Cells(r, 33).Text = no).Select(Function(r) sheet.Cells(r, 31).Text).ToArray()
+                           End Function)
+        Assert.Equal({pr}, shown)
+    End Sub
 End Class
 
 ' The client list marks each quarter whose return holds challans: the 26Q first quarter once it is
