@@ -257,7 +257,9 @@ L1:     MsgBox("Error at frmForm15CBNew : LoadForm15CB " & vbCrLf & Err.Descript
         ' Passing Nothing as the namespace makes the collection use the target namespace declared
         ' inside the schema. The schema is loaded from the Schema folder under the program's
         ' start-up folder.
-        Mschemacoll.Add(Nothing, New XmlTextReader(Application.StartupPath & "\Schema\Form15CB\Form15CB.xsd"))
+        Dim xsdReader As New XmlTextReader(Application.StartupPath & "\Schema\Form15CB\Form15CB.xsd")
+        Mschemacoll.Add(Nothing, xsdReader)
+        xsdReader.Close()
 
         'use an XmlValidatingReader to validate the xml against the schema
         Mtreader = New XmlTextReader(objFileDlg.FileName)
@@ -274,7 +276,7 @@ L1:     MsgBox("Error at frmForm15CBNew : LoadForm15CB " & vbCrLf & Err.Descript
         Mreader.Close()
 
         If ErrorFileName = "" Then
-            MessageBox.Show(strErrDetails)
+            If blnValid = False Then MessageBox.Show(strErrDetails)
         Else
             FileClose(1)
         End If
@@ -298,6 +300,7 @@ L0:     Exit Sub
 L1:     MsgBox("Error at frmForm15CB - btnValidateXML " & vbCrLf & Err.Description, MsgBoxStyle.Information)
         Resume L2
 L2:     On Error Resume Next
+        If xsdReader IsNot Nothing Then xsdReader.Close()
         If Mreader IsNot Nothing Then Mreader.Close()
         If ErrorFileName <> "" Then FileClose(1)
     End Sub
