@@ -64,4 +64,52 @@ Public Class Form15CCTests
         Assert.Equal("Remittee With A Long Name", CStr(Sql("Select RemitteeName from TDS_Form15CCDetails where AssesseeNo=" & no)))
         CloseForm("frmForm15CC")
     End Sub
+
+    ' A second save whose remittance row has its amount left blank stops on that row: the rows
+    ' saved before are kept, and no success is reported.
+    <Fact>
+    Public Sub BlankAmount_KeepsTheSavedRemittances()
+        Dim no = TheAssessee()
+        Dim f = OpenByMenu("ToolStripMenuItem7_Click_2", "frmForm15CC")
+        Dim remittee = "Remittee Kept " & (DateTime.Now.Ticks Mod 100000).ToString()
+        Dim sheet = Ui.Run(Function() Field(Of FarPoint.Win.Spread.SheetView)(f, "sprChallan_Sheet1"))
+        Ui.Run(Sub()
+                   sheet.ClearRange(0, 0, sheet.RowCount, sheet.ColumnCount, True)
+                   Dim row = {"Remitter One", "Yes", "ABCPR1234K", remittee, "", "1000", DateTime.Today.ToString("dd/MM/yyyy"), "GERMANY-49", "S1099", "123456789012345"}
+                   For c = 0 To 9
+                       sheet.Cells(0, c).Text = row(c)
+                   Next
+                   Click(f, "btnSave_Click")
+                   Ui.Messages.Clear()
+                   sheet.Cells(0, 5).Text = ""
+                   Click(f, "btnSave_Click")
+               End Sub)
+        Dim kept = CLng(Sql("Select count(*) from TDS_Form15CCDetails where AssesseeNo=" & no & " and RemitteeName='" & remittee & "'"))
+        Sql("Delete from TDS_Form15CCDetails where AssesseeNo=" & no & " and RemitteeName='" & remittee & "'")
+        Assert.Equal(1L, kept)
+        Assert.DoesNotContain("Data Saved Successfully", Ui.Messages)
+        CloseForm("frmForm15CC")
+    End Sub
+
+    ' The statement's XML carries the assessment year that follows its financial year.
+    <Fact>
+    Public Sub Xml_CarriesTheAssessmentYearAfterTheFinancialYear()
+        TheAssessee()
+        Dim f = OpenByMenu("ToolStripMenuItem7_Click_2", "frmForm15CC")
+        Dim xml = Path.Combine(Path.GetTempPath(), "test-15CC-AY-" & DateTime.Now.Ticks & ".xml")
+        Dim fy = Ui.Run(Function()
+                            Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprChallan_Sheet1")
+                            sheet.ClearRange(0, 0, sheet.RowCount, sheet.ColumnCount, True)
+                            SetText(f, "txtDate", DateTime.Today.ToString("dd/MM/yyyy"))
+                            Return Field(Of Control)(f, "lblFY").Text
+                        End Function)
+        AnswerFileDialog(xml)
+        Ui.Run(Sub() Click(f, "btnGenerateXML_Click"))
+        Ui.Pump(500)
+        Assert.True(File.Exists(xml), "no XML; messages: " & String.Join(" | ", Ui.Messages))
+        Dim text = File.ReadAllText(xml)
+        File.Delete(xml)
+        Assert.Contains("<p:AssessmentYear>" & (CInt(fy.Split("-"c)(0)) + 1).ToString() & "</p:AssessmentYear>", text)
+        CloseForm("frmForm15CC")
+    End Sub
 End Class
