@@ -90,4 +90,28 @@ Public Class Form15CBTests
         Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error at"))
         CloseForm("frmForm15CBNew")
     End Sub
+
+    ' A certificate whose beneficiary and accountant addresses hold only the country prints the
+    ' country's name in each address, not its dialling code.
+    <Fact>
+    Public Sub Preview_PrintsTheCountryNameOfAnAddressOfOnlyACountry()
+        TheAssessee()
+        Dim f = OpenByMenu("Form15CBNewToolStripMenuItem10_Click", "frmForm15CBNew")
+        Ui.Run(Sub()
+                   Press(f, "btnNew")
+                   For Each name In {"txtBeneficiaryFlat", "txtBeneficiaryPremises", "txtBeneficiaryRoad", "txtBeneficiaryArea", "txtBeneficiaryCity", "txtBeneficiaryState", "txtBeneficiaryZIPCode",
+                                     "txtAccountantFlat", "txtAccountantPremises", "txtAccountantRoad", "txtAccountantArea", "txtAccountantCity", "txtAccountantState", "txtAccountantPIN"}
+                       SetText(f, name, "")
+                   Next
+                   For Each pair In {"cboBeneficiaryCountry=Germany-49", "cboAccountantCountry=India-91"}
+                       Dim c = Field(Of ComboBox)(f, pair.Split("="c)(0))
+                       c.SelectedIndex = c.Items.IndexOf(pair.Split("="c)(1))
+                   Next
+                   Press(f, "btnPreview")
+               End Sub)
+        Assert.Equal("Germany", Ui.Run(Function() ReportText("txtBenificiaryAddress")))
+        Assert.Equal("India", Ui.Run(Function() ReportText("txtCAAddress")))
+        CloseForm("frmPreview")
+        CloseForm("frmForm15CBNew")
+    End Sub
 End Class
