@@ -19,12 +19,11 @@ Partial Public Class FrmForm15GOld
         Dim dt As New DataTable
 
         ' When no saved declaration is selected (blank or -1), rows are matched by assessee number
-        ' and PAN instead of ParentID. The loaders also treat "0" this way, but this check does
-        ' not, so "0" here queries ParentID = 0.
+        ' instead of ParentID, which covers every row the loaders can show, whatever the PAN now
+        ' reads. The loaders also treat "0" this way, but this check does not, so "0" here queries
+        ' ParentID = 0.
         If lblID.Text = "" Or lblID.Text = "-1" Then
-            ' The backslash is doubled because MySQL reads it as an escape inside string literals
-            ' by default. The single quote is doubled so the PAN cannot close the literal.
-            strSQL = "Select * From TDS_Form15GSums where " & "AssesseeNo= " & lblAssesseeNo.Text & " And PAN ='" & txtPAN.Text.Replace("\", "\\").Replace("'", "''") & "' Order By ID"
+            strSQL = "Select * From TDS_Form15GSums where " & "AssesseeNo= " & lblAssesseeNo.Text & " Order By ID"
         Else
             strSQL = "Select * From TDS_Form15GSums where ParentID= " & lblID.Text & " Order By ID"
         End If
@@ -97,7 +96,7 @@ err1:
         Dim dt As New DataTable
 
         If lblID.Text = "" Or lblID.Text = "-1" Then
-            strSQL = "Select * From TDS_Form15GUnits where " & "AssesseeNo= " & lblAssesseeNo.Text & " And PAN ='" & txtPAN.Text.Replace("\", "\\").Replace("'", "''") & "' Order By ID"
+            strSQL = "Select * From TDS_Form15GUnits where " & "AssesseeNo= " & lblAssesseeNo.Text & " Order By ID"
         Else
             strSQL = "Select * From TDS_Form15GUnits where ParentID= " & lblID.Text & " Order By ID"
         End If
@@ -161,7 +160,7 @@ err1:
         Dim dt As New DataTable
 
         If lblID.Text = "" Or lblID.Text = "-1" Then
-            strSQL = "Select * From TDS_Form15GAccounts where " & "AssesseeNo= " & lblAssesseeNo.Text & " And PAN ='" & txtPAN.Text.Replace("\", "\\").Replace("'", "''") & "' Order By ID"
+            strSQL = "Select * From TDS_Form15GAccounts where " & "AssesseeNo= " & lblAssesseeNo.Text & " Order By ID"
         Else
             strSQL = "Select * From TDS_Form15GAccounts where ParentID= " & lblID.Text & " Order By ID"
         End If
@@ -259,8 +258,8 @@ err1:
         txtRoad.Text = frmAssesseeIndex.txtRoad.Text
         txtNameOfBusiness.Text = frmAssesseeIndex.txtOfficeName.Text
         txtWard.Text = frmAssesseeIndex.cboWard.Text
-        ' The master's cboFY value fills the last assessment, ending year and previous year
-        ' fields. lblAY fills both assessment year fields.
+        ' The master's cboFY value fills the last assessment field; the ending year and previous
+        ' year fields get 31 March of the year's end. lblAY fills both assessment year fields.
         txtLastAssessement.Text = frmAssesseeIndex.cboFY.Text
         txtresi.Text = frmAssesseeIndex.cboResStatus.Text
         cmbStatus.Text = frmAssesseeIndex.cboStatus.Text
@@ -272,8 +271,8 @@ err1:
         txtTelephone.Text = frmAssesseeIndex.txtPhone1.Text
         txtMobile.Text = frmAssesseeIndex.txtMobile1.Text
         txtAssessementyearD.Text = lblAY.Text
-        txtEndingYear.Text = frmAssesseeIndex.cboFY.Text
-        txtPreviousyear.Text = frmAssesseeIndex.cboFY.Text
+        txtEndingYear.Text = "31/03/" & lblFY.Text.Substring(5, 4)
+        txtPreviousyear.Text = "31/03/" & lblFY.Text.Substring(5, 4)
         txtAssessementYear2.Text = lblAY.Text
         txtplace.Text = frmAssesseeIndex.txtCity.Text
         txtPAN.Text = frmAssesseeIndex.txtPAN.Text
