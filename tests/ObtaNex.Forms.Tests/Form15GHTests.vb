@@ -53,6 +53,23 @@ Public Class Form15GHTests
     End Sub
 
     <Fact>
+    Public Sub Form15G_NewDeclaration_SavesTheYearEndDateInTheVerification()
+        Dim no = TheAssessee()
+        Dim f = OpenByMenu("Form15GToolStripMenuItem_Click", "FrmForm15G")
+        Dim pan = "ABCPE" & (DateTime.Now.Ticks Mod 10000).ToString("0000") & "E"
+        Dim fy = Ui.Run(Function()
+                            Click(f, "btnNew_Click")
+                            SetText(f, "txtPAN", pan)
+                            Click(f, "btnSave_Click")
+                            Return Field(Of Control)(f, "lblFY").Text
+                        End Function)
+        For Each column In {"VerificationEndingYear", "VerificationPreviousYear"}
+            Assert.Equal("31/03/" & fy.Substring(5, 4), CStr(Sql("Select " & column & " from TDS_Form15GNew where AssesseeNo=" & no & " and PAN='" & pan & "'")))
+        Next
+        CloseForm("FrmForm15G")
+    End Sub
+
+    <Fact>
     Public Sub Form15HOld_OlderDeclarationPicked_ShowsItsOwnTicksAndPhone_SavesInItsRow()
         Dim no = TheAssessee()
         Dim f = OpenByMenu("Form15HOldToolStripMenuItem_Click", "frmForm15HOld")
