@@ -30,4 +30,54 @@ Public Class ConsolidatedTests
         File.Delete(txt) : File.Delete(csv)
         CloseForm(form)
     End Sub
+
+    <Fact>
+    Public Sub Form15GImport_LineWithOnlyTheSerial_KeepsEveryDeclarant()
+        Dim no = TheAssessee()
+        Dim f = OpenByMenu("ToolStripMenuItem8_Click", "frmForm15GSupplement")
+        Dim pan = "ABCPJ" & (DateTime.Now.Ticks Mod 10000).ToString("0000") & "J"
+        Dim txt = Path.Combine(Path.GetTempPath(), "test-15g-short-line.txt")
+        File.WriteAllLines(txt, {"Record Type" & vbTab & "Sr. No." & vbTab & "Name" & vbTab & "PAN", "(1)" & vbTab & "(2)" & vbTab & "(3)" & vbTab & "(4)",
+                                 "DD" & vbTab & "1" & vbTab & "Declarant One" & vbTab & pan, "DD" & vbTab & "2"})
+        Ui.Run(Sub() Field(Of ComboBox)(f, "cboQuarter").SelectedIndex = 1)
+        AnswerFileDialog(txt)
+        Ui.Run(Sub() Press(f, "btnImportTabDelimitedBasicDetails"))
+        Ui.Pump(300)
+        Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("frmForm15GSupplement - Import"))
+        Assert.Equal(2L, CLng(Sql("Select Count(*) from TDS_Form15GSupBasicDetail where AssesseeNo=" & no & " and Quarter='Q2' and ReturnType='Original'")))
+        Assert.NotNull(Sql("Select SNO from TDS_Form15GSupBasicDetail where AssesseeNo=" & no & " and Quarter='Q2' and PAN='" & pan & "'"))
+        File.Delete(txt)
+        CloseForm("frmForm15GSupplement")
+    End Sub
+
+    <Fact>
+    Public Sub Form15GFilledFromSavedDeclaration_KeepsItsSerialNumber()
+        TheAssessee()
+        Dim f = OpenByMenu("Form15GToolStripMenuItem_Click", "FrmForm15G")
+        Dim pan = "ABCPN" & (DateTime.Now.Ticks Mod 10000).ToString("0000") & "N"
+        Dim uin = Ui.Run(Function()
+                             Dim fy = Field(Of Control)(f, "lblFY").Text
+                             Dim tan = Field(Of Control)(DefaultForm("frmAssesseeIndex"), "txtTAN").Text
+                             Click(f, "btnNew_Click")
+                             SetText(f, "txtPAN", pan)
+                             SetText(f, "txtUINo", "G000000007" & fy.Substring(0, 4) & fy.Substring(7, 2) & tan)
+                             SetText(f, "txtDateOfDeclarationReceived", "15/05/" & fy.Substring(0, 4))
+                             Click(f, "btnSave_Click")
+                             Return "G000000007" & fy.Substring(0, 4) & fy.Substring(7, 2) & tan
+                         End Function)
+        CloseForm("FrmForm15G")
+        f = OpenByMenu("ToolStripMenuItem8_Click", "frmForm15GSupplement")
+        Dim seen = Ui.Run(Function()
+                              Field(Of ComboBox)(f, "cboQuarter").SelectedIndex = 0
+                              Press(f, "btnFillFrom15G")
+                              Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprBasicDetails_Sheet1")
+                              For r = 0 To sheet.RowCount - 1
+                                  If sheet.Cells(r, 5).Text = pan Then Return (sheet.Cells(r, 2).Text, sheet.Cells(r, 3).Text)
+                              Next
+                              Return ("not filled", "")
+                          End Function)
+        Assert.Equal("7", seen.Item1)
+        Assert.Equal(uin, seen.Item2)
+        CloseForm("frmForm15GSupplement")
+    End Sub
 End Class
