@@ -629,11 +629,11 @@ Err_Renamed:
         Dim strSQL As String
         Dim objTable As New DataTable
         Dim objRow As DataRow
-        ' Before the parent record has an ID, child rows are found by assessee and PAN; once it
-        ' has one, they are found by ParentID alone. Doubling single quotes keeps a PAN containing
-        ' ' inside the string literal.
+        ' Before the parent record has an ID, child rows are found by assessee, which covers every
+        ' row the loader can show whatever the PAN now reads; once it has one, they are found by
+        ' ParentID alone.
         If lblID.Text = "" Or lblID.Text = "-1" Then
-            strSQL = "Select * From TDS_Form15GShares where AssesseeNo= " & lblAssesseeNo.Text & "  And PAN ='" & Replace(txtPAN.Text, "'", "''") & "' Order By ID"
+            strSQL = "Select * From TDS_Form15GShares where AssesseeNo= " & lblAssesseeNo.Text & " Order By ID"
         Else
             strSQL = "Select * From TDS_Form15GShares where ParentID= " & lblID.Text & " Order By ID"
         End If
@@ -698,7 +698,7 @@ Err_Renamed:
         Dim objTable As New DataTable
         Dim objRow As DataRow
         If lblID.Text = "" Or lblID.Text = "-1" Then
-            strSQL = "Select * From TDS_Form15GSecurities where AssesseeNo= " & lblAssesseeNo.Text & " And PAN ='" & Replace(txtPAN.Text, "'", "''") & "' Order By ID"
+            strSQL = "Select * From TDS_Form15GSecurities where AssesseeNo= " & lblAssesseeNo.Text & " Order By ID"
         Else
             strSQL = "Select * From TDS_Form15GSecurities where ParentID= " & lblID.Text & " Order By ID"
         End If
