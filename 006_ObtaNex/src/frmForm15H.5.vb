@@ -33,6 +33,7 @@ Partial Public Class frmForm15H
             ' stays inside the SQL literal; for example, AB'C becomes AB''C.
             StrSQL = "Select * From TDS_DeducteeDetails Where PAN ='" & Replace(cbo15HNameOfAssessee.Items(cbo15HNameOfAssessee.SelectedIndex)(0).ToString, "'", "''") & "'"
             CheckDatabaseConnection()
+            txt15HDOB.Text = "__/__/____"
             ' Both backends read the same column names and fill the same fields. Any change to one
             ' branch has to be made in the other as well.
             If Not blnIsMySql Then
@@ -216,6 +217,8 @@ Partial Public Class frmForm15H
 
 L0:     Exit Sub
 L1:     MsgBox("Error at frmForm15G : cboNameOfAssessee_SelectedIndexChanged " & vbCrLf & Err.Description, MsgBoxStyle.Information)
+        If Not dr Is Nothing AndAlso Not dr.IsClosed Then dr.Close()
+        If Not drMysql Is Nothing AndAlso Not drMysql.IsClosed Then drMysql.Close()
         ' Resume clears the pending error before leaving, so the next event starts with a clean
         ' Err state.
         Resume L0
@@ -245,6 +248,7 @@ L1:     MsgBox("Error at frmForm15G : cboNameOfAssessee_SelectedIndexChanged " &
             ' carry over into a non-corporate declaration.
             txt15HNameOfPerson.Text = ""
             txt15HPANOfPerson.Text = ""
+            txt15hTAN.Text = ""
             txt15HAddress.Text = ""
             txt15HEmail2.Text = ""
             txt15HSTD2.Text = ""
