@@ -54,9 +54,9 @@ Partial Public Class frmForm15HOld
         txt15hTAN.Text = frmAssesseeIndex.txtTAN.Text
         Dim strDeductor As String = ""
 
-        ' The flat is always the first part, even when it is empty, so an empty flat makes the
-        ' address start with ", ". Each later part is added only when it is non-empty. For
-        ' example, flat 12, area Old Town and PIN 400001 give "12, Old Town, Pincode: 400001".
+        ' The flat is always the first part; when it is empty, the leading ", " is dropped below.
+        ' Each later part is added only when it is non-empty. For example, flat 12, area Old Town
+        ' and PIN 400001 give "12, Old Town, Pincode: 400001".
         strDeductor = frmAssesseeIndex.txtFlat.Text
         If frmAssesseeIndex.txtPremises.Text <> "" Then strDeductor = strDeductor & ", " & frmAssesseeIndex.txtPremises.Text
         If frmAssesseeIndex.txtArea.Text <> "" Then strDeductor = strDeductor & ", " & frmAssesseeIndex.txtArea.Text
@@ -66,6 +66,7 @@ Partial Public Class frmForm15HOld
         ' The state ends the address in parentheses with no comma before it, for example "...
         ' Pincode: 400001 (Goa )".
         If frmAssesseeIndex.cboState.Text <> "" Then strDeductor = strDeductor & " (" & frmAssesseeIndex.cboState.Text & " )"
+        If strDeductor.StartsWith(", ") Then strDeductor = strDeductor.Substring(2)
         txt15HAddress.Text = strDeductor
 
         txt15HEmail2.Text = frmAssesseeIndex.txtEmail1.Text
