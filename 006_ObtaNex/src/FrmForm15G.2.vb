@@ -98,11 +98,11 @@ Partial Public Class FrmForm15G
                 Exit Sub
             End If
             rdr2.Close()
-            ' The CREATE statement has no FY column. A table made here only gains FY on the next
-            ' call, when the exists branch runs the ALTER.
+            ' The CREATE statement includes FY, so a table made here can be saved to at once.
             strSql = "CREATE TABLE [dbo].[TDS_Form15GIncome](" &
                               vbTab & "[ID] [bigint] IDENTITY(1,1) NOT NULL," &
                               vbTab & "[AssesseeNo] [bigint] NULL," &
+                              vbTab & "[FY] [nvarchar](20) NULL," &
                               vbTab & "[PAN] [nvarchar](50) NULL," &
                               vbTab & "[SrNo] [bigint] NULL," &
                               vbTab & "[IDNoOfAccount] [nvarchar](max) NULL," &
@@ -132,6 +132,7 @@ Partial Public Class FrmForm15G
             strSql = "CREATE TABLE IF NOT EXISTS TDS_Form15GIncome(" & vbCrLf & _
                     "ID bigint NOT NULL AUTO_INCREMENT," & vbCrLf & _
                     "AssesseeNo bigint NULL," & vbCrLf & _
+                    "FY nvarchar(20) NULL," & vbCrLf & _
                     "PAN nvarchar(50) NULL," & vbCrLf & _
                     "SrNo bigint NULL," & vbCrLf & _
                     "IDNoOfAccount nvarchar(500) NULL," & vbCrLf & _
