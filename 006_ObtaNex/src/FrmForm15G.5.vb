@@ -253,6 +253,8 @@ RoutineExit:
 RoutineError: 
 		' The message names the form and the handler so the failing routine can be identified.
 		MsgBox("Error at frmForm15G : cboNameOfAssessee_SelectedIndexChanged " & vbCrLf & Err.Description, MsgBoxStyle.Information)
+		If Not rsList Is Nothing AndAlso Not rsList.IsClosed Then rsList.Close()
+		If Not mySQLRsList Is Nothing AndAlso Not mySQLRsList.IsClosed Then mySQLRsList.Close()
 		Resume RoutineExit
 	End Sub
 	
@@ -284,6 +286,7 @@ RoutineError:
             ' These fields are emptied every time the box is unticked.
             txtNameOfPerson.Text = ""
             txtPanOfPerson.Text = ""
+            txtTANOfPerson.Text = ""
             txtAddress.Text = ""
             txtEmail2.Text = ""
             txtSTD2.Text = ""
