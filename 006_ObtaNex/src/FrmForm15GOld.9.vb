@@ -5,8 +5,7 @@ Partial Public Class FrmForm15GOld
 
     ''' <summary>
     ''' Unchecked copies the declarant's details from the client record and blanks the deductor
-    ''' fields, apart from TAN. Checked fills only the deductor fields and leaves the declarant
-    ''' fields as they are.
+    ''' fields. Checked fills only the deductor fields and leaves the declarant fields as they are.
     ''' </summary>
     Private Sub chkCorporate_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkCorporate.CheckedChanged
         If chkCorporate.Checked = False Then
@@ -33,6 +32,7 @@ Partial Public Class FrmForm15GOld
 
             txtNameOfPerson.Text = ""
             txtPanOfPerson.Text = ""
+            txtTANOfPerson.Text = ""
             txtAddress.Text = ""
             txtEmail2.Text = ""
             txtSTD2.Text = ""
@@ -63,7 +63,7 @@ Partial Public Class FrmForm15GOld
         txtTANOfPerson.Text = frmAssesseeIndex.txtTAN.Text
         ' Flat is taken as it stands, and each later non-empty part is appended after ", ". PIN
         ' gets a "Pincode: " label and State goes in parentheses. Flat A, Area B, PIN P and State
-        ' S give "A, B, Pincode: P (S )". An empty Flat makes the text start with ", ".
+        ' S give "A, B, Pincode: P (S )". An empty Flat's leading ", " is dropped.
         strAddress = frmAssesseeIndex.txtFlat.Text
         If frmAssesseeIndex.txtPremises.Text <> "" Then strAddress = strAddress & ", " & frmAssesseeIndex.txtPremises.Text
         If frmAssesseeIndex.txtArea.Text <> "" Then strAddress = strAddress & ", " & frmAssesseeIndex.txtArea.Text
@@ -72,6 +72,7 @@ Partial Public Class FrmForm15GOld
         If frmAssesseeIndex.txtCity.Text <> "" Then strAddress = strAddress & ", " & frmAssesseeIndex.txtCity.Text
         If frmAssesseeIndex.mskPIN.Text <> "" Then strAddress = strAddress & ", Pincode: " & frmAssesseeIndex.mskPIN.Text
         If frmAssesseeIndex.cboState.Text <> "" Then strAddress = strAddress & " (" & frmAssesseeIndex.cboState.Text & " )"
+        If strAddress.StartsWith(", ") Then strAddress = strAddress.Substring(2)
         txtAddress.Text = strAddress
         txtEmail2.Text = frmAssesseeIndex.txtEmail1.Text
         txtSTD2.Text = frmAssesseeIndex.txtSTD1.Text
