@@ -6,8 +6,8 @@ Partial Public Class FrmForm15G
 
     ''' <summary>
     ''' Fills the deductor fields from the assessee index form. The address adds each non-empty part
-    ''' after a comma, but the flat is always placed first, even when empty. The PIN is labelled,
-    ''' and the state goes in brackets at the end.
+    ''' after a comma, the flat first; an empty flat's leading comma is dropped. The PIN is
+    ''' labelled, and the state goes in brackets at the end.
     ''' </summary>
     Private Sub PopulateDeductorInfo()
         txtNameOfPerson.Text = strAssesseeName
@@ -33,6 +33,7 @@ Partial Public Class FrmForm15G
         If frmAssesseeIndex.cboState.Text <> "" Then
             strAddress = strAddress & " (" & frmAssesseeIndex.cboState.Text & " )"
         End If
+        If strAddress.StartsWith(", ") Then strAddress = strAddress.Substring(2)
         txtAddress.Text = strAddress
         txtEmail2.Text = frmAssesseeIndex.txtEmail1.Text
         txtSTD2.Text = frmAssesseeIndex.txtSTD1.Text
