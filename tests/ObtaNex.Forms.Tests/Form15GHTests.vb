@@ -205,4 +205,20 @@ Public Class Form15GHTests
         CloseForm("frmPreview")
         CloseForm("FrmForm15GOld")
     End Sub
+
+    <Fact>
+    Public Sub Form15H_DeductorWithoutFlat_SavesAddressWithoutLeadingComma()
+        Dim no = TheAssessee()
+        Dim f = OpenByMenu("Form15HToolStripMenuItem_Click_1", "frmForm15H")
+        Dim pan = "ABCPC" & (DateTime.Now.Ticks Mod 10000).ToString("0000") & "C"
+        Ui.Run(Sub()
+                   Click(f, "btnNew_Click")
+                   SetText(f, "txt15HPAN", pan)
+                   Field(Of CheckBox)(f, "chkCorporate").Checked = False
+                   Field(Of CheckBox)(f, "chkCorporate").Checked = True
+                   Click(f, "btnSave_Click")
+               End Sub)
+        Assert.StartsWith("Pune", CStr(Sql("Select Address2 from TDS_Form15HNew where AssesseeNo=" & no & " and PAN='" & pan & "'")))
+        CloseForm("frmForm15H")
+    End Sub
 End Class
