@@ -221,4 +221,25 @@ Public Class Form15GHTests
         Assert.StartsWith("Pune", CStr(Sql("Select Address2 from TDS_Form15HNew where AssesseeNo=" & no & " and PAN='" & pan & "'")))
         CloseForm("frmForm15H")
     End Sub
+
+    <Fact>
+    Public Sub Form15H_AssesseeOfOtherStatus_DeclarantIsTheResponsiblePerson()
+        TheAssessee()
+        Dim status = Ui.Run(Function() Field(Of ComboBox)(List(), "cboStatus"))
+        Dim before = Ui.Run(Function() (status.SelectedIndex, Field(Of Control)(List(), "txtPRNAme").Text))
+        Try
+            Ui.Run(Sub()
+                       status.SelectedIndex = 1
+                       SetText(List(), "txtPRNAme", "RESPONSIBLE PERSON")
+                   End Sub)
+            Dim f = OpenByMenu("Form15HToolStripMenuItem_Click_1", "frmForm15H")
+            Assert.Equal("RESPONSIBLE PERSON", Ui.Run(Function() Field(Of Control)(f, "txt15HName").Text))
+        Finally
+            Ui.Run(Sub()
+                       status.SelectedIndex = before.Item1
+                       SetText(List(), "txtPRNAme", before.Item2)
+                   End Sub)
+            CloseForm("frmForm15H")
+        End Try
+    End Sub
 End Class
