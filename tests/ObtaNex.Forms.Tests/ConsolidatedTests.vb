@@ -80,4 +80,22 @@ Public Class ConsolidatedTests
         Assert.Equal(uin, seen.Item2)
         CloseForm("frmForm15GSupplement")
     End Sub
+
+    <Fact>
+    Public Sub Form15HStatement_FillFrom15H_LeavesNoEarlierIncomeAmount()
+        TheAssessee()
+        Dim f = OpenByMenu("Form15HConsolidatedToolStripMenuItem9_Click", "frmForm15HSupplement")
+        ' A quarter that holds no declaration received today, so nothing is brought in.
+        Dim quarter = If(DateTime.Today.Month >= 4 AndAlso DateTime.Today.Month <= 6, 1, 0)
+        Dim left = Ui.Run(Function()
+                              Field(Of ComboBox)(f, "cboQuarter").SelectedIndex = quarter
+                              Dim income = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprIncomeDetails_Sheet1")
+                              income.Cells(0, 5).Text = "Interest"
+                              income.Cells(0, 6).Value = 5000
+                              Press(f, "btnFillFrom15H")
+                              Return income.Cells(0, 6).Text & income.Cells(0, 5).Text
+                          End Function)
+        Assert.Equal("", left)
+        CloseForm("frmForm15HSupplement")
+    End Sub
 End Class
