@@ -387,13 +387,13 @@ Err_Handler:
         objPdfRdr.Dispose()
 
 
-        ' Intermediate files strictly between the first and the last page are deleted. The last
+        ' Intermediate files for every page before the last page are deleted. The last
         ' page's file holds every signature and becomes the output; with a single page, the first
         ' and last are the same file.
         For i As Integer = 1 To intNumberOfPages
             If SignatureAllPages = True Then
                 Dim s As Object
-                If i <> intFirstPage Then
+                If i <> intNumberOfPages Then
                     If (i <> intNumberOfPages) Then
                         Kill(SignedCertificate.Substring(0, SignedCertificate.Length - 4) & i.ToString & ".pdf")
                     End If
