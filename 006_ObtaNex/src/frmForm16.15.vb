@@ -220,6 +220,6 @@ ExitLine:
         Exit Sub
 ErrGen:
         MsgBox("Error at frmForm16 : GenerateCertificateFrom24Q " & vbCrLf & Err.Description, MsgBoxStyle.Information)
-        Resume ExitLine
+        Err.Raise(Err.Number, Err.Source, Err.Description)
     End Sub
 End Class
