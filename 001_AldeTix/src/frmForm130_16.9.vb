@@ -182,10 +182,9 @@ Partial Public Class frmForm130_16
                  "' And FormType ='" & strFormType & "' And CertificateNo='" & strCertNoSql & "'"
         rstCP = GetTable(strSQL)
         Dim rowCP As DataRow
-        ' Deducted and deposited amounts are not compared with zero here. They are turned into
-        ' whole numbers and combined bitwise with the first test, so any value that rounds to
-        ' nonzero writes the quarter row, a negative one included, while 0.4 alone does not.
-        If (Val(txtAmtPaid1.Text) > 0 Or Val(txtTotalTaxDeducted1.Text) Or Val(txtTotalTaxDeposited1.Text)) Then
+        ' A quarter row is written when its amount paid, tax deducted or tax deposited is above
+        ' zero.
+        If (Val(txtAmtPaid1.Text) > 0 Or Val(txtTotalTaxDeducted1.Text) > 0 Or Val(txtTotalTaxDeposited1.Text) > 0) Then
             rowCP = rstCP.NewRow
             rowCP("AssesseeNo") = Val(lblAssesseeNo.Text)
             rowCP("AY") = Microsoft.VisualBasic.Left(txtAY.Text, 4)
@@ -201,7 +200,7 @@ Partial Public Class frmForm130_16
             rowCP("FormType") = strFormType
             rstCP.Rows.Add(rowCP)
         End If
-        If (Val(txtAmtPaid2.Text) > 0 Or Val(txtTotalTaxDeducted2.Text) Or Val(txtTotalTaxDeposited2.Text)) Then
+        If (Val(txtAmtPaid2.Text) > 0 Or Val(txtTotalTaxDeducted2.Text) > 0 Or Val(txtTotalTaxDeposited2.Text) > 0) Then
             rowCP = rstCP.NewRow
             rowCP("AssesseeNo") = Val(lblAssesseeNo.Text)
             rowCP("AY") = Microsoft.VisualBasic.Left(txtAY.Text, 4)
@@ -215,7 +214,7 @@ Partial Public Class frmForm130_16
             rowCP("FormType") = strFormType
             rstCP.Rows.Add(rowCP)
         End If
-        If (Val(txtAmtPaid3.Text) > 0 Or Val(txtTotalTaxDeducted3.Text) Or Val(txtTotalTaxDeposited3.Text)) Then
+        If (Val(txtAmtPaid3.Text) > 0 Or Val(txtTotalTaxDeducted3.Text) > 0 Or Val(txtTotalTaxDeposited3.Text) > 0) Then
             rowCP = rstCP.NewRow
             rowCP("AssesseeNo") = Val(lblAssesseeNo.Text)
             rowCP("AY") = Microsoft.VisualBasic.Left(txtAY.Text, 4)
@@ -229,7 +228,7 @@ Partial Public Class frmForm130_16
             rowCP("FormType") = strFormType
             rstCP.Rows.Add(rowCP)
         End If
-        If (Val(txtAmtPaid4.Text) > 0 Or Val(txtTotalTaxDeducted4.Text) Or Val(txtTotalTaxDeposited4.Text)) Then
+        If (Val(txtAmtPaid4.Text) > 0 Or Val(txtTotalTaxDeducted4.Text) > 0 Or Val(txtTotalTaxDeposited4.Text) > 0) Then
             rowCP = rstCP.NewRow
             rowCP("AssesseeNo") = Val(lblAssesseeNo.Text)
             rowCP("AY") = Microsoft.VisualBasic.Left(txtAY.Text, 4)
