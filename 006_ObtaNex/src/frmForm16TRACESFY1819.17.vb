@@ -73,10 +73,10 @@ Partial Public Class frmForm16TRACESFY1819
         ' Errors from the dialog are ignored and execution continues with the next line.
         On Error Resume Next
         Dim g As New FolderBrowserDialog
-        g.ShowDialog()
-        ' If the dialog is cancelled, SelectedPath stays at its initial empty value. That empty
-        ' value replaces whatever path the box held before.
-        txt12BAPath.Text = g.SelectedPath
+        ' Only a folder confirmed with OK replaces the path; Cancel keeps it.
+        If g.ShowDialog() = DialogResult.OK Then
+            txt12BAPath.Text = g.SelectedPath
+        End If
     End Sub
 
     ''' <summary>
