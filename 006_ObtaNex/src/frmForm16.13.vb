@@ -85,6 +85,8 @@ Partial Public Class frmForm16
             stPath = Replace(stPath, "/", " ", , , 0)
             stPath = Replace(stPath, "'", " ", , , 0)
             stPath = Replace(stPath, ")", " ", , , 0)
+            stPath = Replace(stPath, ":", " ", , , 0)
+            stPath = Replace(stPath, "\", " ", , , 0)
 
             stPath = ReplaceSpecialCharacter(stPath)
 
