@@ -114,7 +114,7 @@ err_Handler:
             strSQL = strSQL + " Order by Convert(bigint,Replace(CertificateNo,'" & Replace(strPrefix, "'", "''") & "',''))"
 
         Else
-            strSQL = strSQL + " Order by Replace(CertificateNo,'" & Replace(strPrefix, "'", "''") & "','')"
+            strSQL = strSQL + " Order by Cast(Replace(CertificateNo,'" & Replace(strPrefix, "'", "''") & "','') As Unsigned)"
         End If
         Dim dt As DataTable = New DataTable
         DataGateway.CheckDatabaseConnection()
