@@ -98,4 +98,35 @@ Public Class ConsolidatedTests
         Assert.Equal("", left)
         CloseForm("frmForm15HSupplement")
     End Sub
+
+    ' A 15H declarant imported into the statement and previewed from the grid's menu: the
+    ' certificate shows the declarant's own town and email, and with no previous year given the
+    ' assessment year that follows the statement's FY.
+    <Fact>
+    Public Sub Form15HStatement_Preview_ShowsTownEmailAndAssessmentYear()
+        TheAssessee()
+        Dim f = OpenByMenu("Form15HConsolidatedToolStripMenuItem9_Click", "frmForm15HSupplement")
+        Dim pan = "ABCPT" & (DateTime.Now.Ticks Mod 10000).ToString("0000") & "T"
+        Dim txt = Path.Combine(Path.GetTempPath(), "test-15h-preview.txt")
+        Dim cells = {"DD", "1", "Declarant Town", pan, "01/01/1950", "", "", "12", "MG ROAD", "SUNRISE APTS", "CAMP", "PUNE", "", "MAHARASHTRA", "411001", "one@mail.in", "020", "24681357", "9876543210"}
+        File.WriteAllLines(txt, {"Record Type" & vbTab & "Sr. No.", "(1)" & vbTab & "(2)", String.Join(vbTab, cells)})
+        Ui.Run(Sub()
+                   Field(Of ComboBox)(f, "cboQuarter").SelectedIndex = 0
+                   Field(Of ComboBox)(f, "cboReturnType").SelectedIndex = 0
+               End Sub)
+        AnswerFileDialog(txt)
+        Ui.Run(Sub() Press(f, "btnImportTabDelimitedBasicDetails"))
+        Ui.Pump(300)
+        Dim fy = Ui.Run(Function() Field(Of Control)(f, "lblFY").Text)
+        Ui.Run(Sub() Click(f, "Preview15HForSelectedRecordSingleToolStripMenuItem_Click"))
+        Assert.Equal("SUNRISE APTS", ReportText("txt15HCPremises"))
+        Assert.Equal("PUNE", ReportText("txt15HCTown"))
+        Assert.Equal("one@mail.in", ReportText("txt15HCEmail"))
+        Dim y = CInt(fy.Substring(5, 4))
+        Assert.Equal(y & "-" & (y + 1), ReportText("txt15HAssessementYear"))
+        Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error"))
+        File.Delete(txt)
+        CloseForm("frmPreview")
+        CloseForm("frmForm15HSupplement")
+    End Sub
 End Class
