@@ -129,4 +129,28 @@ Public Class ConsolidatedTests
         CloseForm("frmPreview")
         CloseForm("frmForm15HSupplement")
     End Sub
+
+    ' The income lines of the 15H statement imported from their tab-delimited file are numbered
+    ' from 1, the serial number the statement's XML carries.
+    <Fact>
+    Public Sub Form15HStatement_ImportedIncome_IsNumberedFromOne()
+        Dim no = TheAssessee()
+        Dim f = OpenByMenu("Form15HConsolidatedToolStripMenuItem9_Click", "frmForm15HSupplement")
+        Dim id = "SB-" & (DateTime.Now.Ticks Mod 100000).ToString("00000")
+        Dim txt = Path.Combine(Path.GetTempPath(), "test-15h-income.txt")
+        File.WriteAllLines(txt, {"Sr. No." & vbTab & "Identification No." & vbTab & "Section" & vbTab & "Nature" & vbTab & "Amount",
+                                 "1" & vbTab & id & vbTab & "194A" & vbTab & "Interest" & vbTab & "12000",
+                                 "1" & vbTab & id & vbTab & "194A" & vbTab & "Interest" & vbTab & "3000"})
+        Ui.Run(Sub()
+                   Field(Of ComboBox)(f, "cboQuarter").SelectedIndex = 0
+                   Field(Of ComboBox)(f, "cboReturnType").SelectedIndex = 0
+               End Sub)
+        AnswerFileDialog(txt)
+        Ui.Run(Sub() Press(f, "btnImportTabDelimitedIncomeDetails"))
+        Ui.Pump(300)
+        Assert.Equal(1L, CLng(Sql("Select Min(SrNo) from TDS_Form15HSupIncomeDetail where AssesseeNo=" & no & " and IdenficationNum='" & id & "'")))
+        Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error") OrElse m.StartsWith("frmForm15H"))
+        File.Delete(txt)
+        CloseForm("frmForm15HSupplement")
+    End Sub
 End Class
