@@ -72,4 +72,36 @@ Public Class Form16Tests
         Assert.StartsWith("%PDF", File.ReadAllText(pdf))
         File.Delete(pdf)
     End Sub
+
+    ' A manual certificate saved with two Annexure II deposits (none in Annexure I): the register
+    ' of manual certificates counts its two Annexure II rows.
+    <Fact>
+    Public Sub Form16_Register_CountsTheAnnexureIIRows()
+        NewAssessee()
+        Ui.Run(Sub() Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form16FY1819ToolStripMenuItem7").PerformClick())
+        Dim f = OpenForm("frmForm16")
+        Dim counted = Ui.Run(Function()
+                                 Field(Of RadioButton)(f, "radManual").Checked = True
+                                 Click(f, "btnNew_Click")
+                                 Field(Of Control)(f, "txtEmployeeName").Text = "REGISTER EMPLOYEE"
+                                 Field(Of Control)(f, "txtEmployeePAN").Text = "AAAPR1234R"
+                                 Dim annexure = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprAnnexureII_Sheet1")
+                                 For i = 0 To 1
+                                     annexure.Cells(i, 0).Value = 1000 * (i + 1)
+                                     annexure.Cells(i, 1).Text = "0510001"
+                                     annexure.Cells(i, 2).Text = "07/0" & (i + 7) & "/2024"
+                                     annexure.Cells(i, 3).Text = "0001" & i
+                                 Next
+                                 Click(f, "btnSave_Click")
+                                 Dim certificate = Field(Of Control)(f, "txtCertificateNo").Text
+                                 Field(Of RadioButton)(f, "rad24Q").Checked = True
+                                 Field(Of RadioButton)(f, "radManual").Checked = True
+                                 Dim register = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprRegister_Sheet1")
+                                 Dim row = Enumerable.Range(0, register.RowCount).First(Function(r) register.Cells(r, 0).Text = certificate)
+                                 Return register.Cells(row, 12).Text
+                             End Function)
+        Assert.Equal("2", counted)
+        Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error"))
+        Ui.Run(Sub() f.Close())
+    End Sub
 End Class
