@@ -130,7 +130,7 @@ Partial Public Class frmForm16TRACES
             ' real date rather than as text.
             CertificateNoSrtring1 = CertificateNoSrtring1 & " And TaxDepositedDate IS Not NULL Order By  CertificateNo, Convert(smalldatetime,TaxDepositedDate,103)"
         Else
-            CertificateNoSrtring1 = CertificateNoSrtring1 & " And TaxDepositedDate IS Not NULL Order By  CertificateNo, str_to_date('TaxDepositedDate','%d/%m/%YYYY')"
+            CertificateNoSrtring1 = CertificateNoSrtring1 & " And TaxDepositedDate IS Not NULL Order By  CertificateNo, str_to_date(TaxDepositedDate,'%d/%m/%Y')"
         End If
         rsChallanInfo = GetTable(CertificateNoSrtring1)
 
@@ -145,7 +145,7 @@ Partial Public Class frmForm16TRACES
         If (blnIsMySql = False) Then
             CertificateNoSrtring1 = CertificateNoSrtring1 & " And TaxDepositedDate IS Not NULL Order By  CertificateNo, Convert(smalldatetime,TaxDepositedDate,103)"
         Else
-            CertificateNoSrtring1 = CertificateNoSrtring1 & " And TaxDepositedDate IS Not NULL Order By  CertificateNo, str_to_date('TaxDepositedDate','%d/%m/%YYYY')"
+            CertificateNoSrtring1 = CertificateNoSrtring1 & " And TaxDepositedDate IS Not NULL Order By  CertificateNo, str_to_date(TaxDepositedDate,'%d/%m/%Y')"
         End If
         rsChallanInfo1 = GetTable(CertificateNoSrtring1)
 
@@ -302,7 +302,7 @@ Partial Public Class frmForm16TRACES
             chkSelectedRecord.Checked = True
             Dim intStartCertificateNo As Long = 0
             If chkStartCertificate.Checked Then intStartCertificateNo = Me.cboCertificateList.SelectedIndex
-            For i = 0 To Me.cboCertificateList.Items.Count - 1
+            For i = Math.Max(intStartCertificateNo, 0) To Me.cboCertificateList.Items.Count - 1
                 ' Each pass selects the next entry. The query filter and file name read
                 ' txtCertificateNo, txtEmployeeName and txtEmployeePAN, not the list item itself.
                 Me.cboCertificateList.SelectedIndex = i
@@ -380,6 +380,10 @@ L0:
         Exit Sub
 L1:
         MsgBox("Error at frmForm16Traces : btnBulkExport " & vbNewLine & Err.Description, vbInformation)
+        If Report.ReportToView IsNot Nothing Then
+            Report.ReportToView.Dispose()
+            Report.ReportToView = Nothing
+        End If
         ' Resuming at L0 restores the cursor after the error message.
         Resume L0
     End Sub
