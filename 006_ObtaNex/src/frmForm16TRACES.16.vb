@@ -215,8 +215,9 @@ err_Renamed:
         Me.Cursor = Cursors.Default
         Exit Sub
 errHandler:
-        MsgBox(Err.Description, MsgBoxStyle.Information)
-        Exit Sub
+        If store IsNot Nothing Then store.Close()
+        ' Raised on to MergeAndSignCertificate, which shows it instead of reporting success.
+        Err.Raise(Err.Number, Err.Source, Err.Description)
 
 
     End Sub
@@ -228,6 +229,7 @@ errHandler:
         Dim bCompleted As Boolean
         Dim stamper As PdfStamper
         Dim reader1 As PdfReader
+        Dim fsOut As FileStream = Nothing
         Dim lst As Object
 
         Dim oParser As New X509CertificateParser()
@@ -254,6 +256,7 @@ errHandler:
                 ' Any file already in the signed folder with a per-page name, such as "X1.pdf", is
                 ' written over and later deleted.
                 Dim fs As FileStream = New FileStream(SignedCertificate.Substring(0, SignedCertificate.Length - 4) & pgno.ToString() & ".pdf", FileMode.Create, FileAccess.Write)
+                fsOut = fs
 
                 If strPasswordToSet <> "" Then
 
@@ -343,6 +346,7 @@ errHandler:
                 ' SignedCertificate, and the loop ends.
                 If pgno = TotalpageCnt Then
                     Dim fs As FileStream = New FileStream(SignedCertificate, FileMode.Create, FileAccess.Write)
+                    fsOut = fs
 
                     If strPasswordToSet <> "" Then
 
@@ -456,6 +460,7 @@ errHandler:
         Processed = Processed + 1
 
         CreateSignatureAllPages = True
+ReleaseAll:
         ' Some of these objects may already be closed or were never created, for example reader1
         ' when SignatureAllPages is False. Errors from releasing them are ignored.
         On Error Resume Next
@@ -464,6 +469,7 @@ errHandler:
         reader.Dispose()
         reader1.Dispose()
         stamper.Dispose()
+        fsOut.Close()
 ExitSub:
         Exit Function
 err_Renamed:
@@ -471,7 +477,7 @@ err_Renamed:
         ' with the next file.
         CreateSignatureAllPages = False
         MsgBox(Err.Description, vbInformation)
-        Resume ExitSub
+        Resume ReleaseAll
     End Function
 
     ''' <summary>
@@ -485,13 +491,15 @@ err_Renamed:
         Dim document As iTextSharp.text.Document = Nothing
         Dim copy As PdfCopy = Nothing
         Dim page As PdfImportedPage = Nothing
+        Dim outStream As FileStream = Nothing
         Try
             Sourcefile = File1
             reader = New PdfReader(Sourcefile)
             n = reader.NumberOfPages
             document = New iTextSharp.text.Document(reader.GetPageSizeWithRotation(1))
 
-            copy = New PdfCopy(document, New FileStream(outPdf, FileMode.Create))
+            outStream = New FileStream(outPdf, FileMode.Create)
+            copy = New PdfCopy(document, outStream)
             document.Open()
             For i As Integer = 1 To n
                 page = copy.GetImportedPage(reader, i)
@@ -524,6 +532,8 @@ err_Renamed:
             End If
             document.Close()
         Catch ex As Exception
+            If outStream IsNot Nothing Then outStream.Close()
+            If reader IsNot Nothing Then reader.Close()
             Throw ex
         Finally
         End Try
