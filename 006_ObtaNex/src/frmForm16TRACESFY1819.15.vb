@@ -510,7 +510,7 @@ ErrHandler1:
             Report.ReportToView = Nothing
         Next
 
-        txtStatus.Text = strStatus & System.Environment.NewLine & cboCertificateList.Items.Count.ToString & " Certificates Exported Successfully at " & strPartBPath & System.Environment.NewLine
+        txtStatus.Text = strStatus & System.Environment.NewLine & (cboCertificateList.Items.Count - intCertStartCount).ToString & " Certificates Exported Successfully at " & strPartBPath & System.Environment.NewLine
 
         ' Merging and signing run once, after all certificates are exported. They use the folder
         ' paths set in the loop.
@@ -522,6 +522,10 @@ ErrHandler:
         Exit Sub
 ErrHandler1:
         MsgBox("Error at frmForm16TRACESFY1819 : btnBulkExport " & vbNewLine & Err.Description, MsgBoxStyle.Information)
+        If Report.ReportToView IsNot Nothing Then
+            Report.ReportToView.Dispose()
+            Report.ReportToView = Nothing
+        End If
         Resume ErrHandler
     End Sub
 End Class
