@@ -122,6 +122,7 @@ Partial Public Class frmForm16TRACESFY1819
                     Next
                 End If
 
+                If str12BAFile = "" Then strTempPath = ""
                 strStatus = "Merging File " & strPartAFile & ", " & strPartBFileList(i) & " , " & strTempPath & " in progress.."
                 txtStatus.Text = strStatusText & Environment.NewLine & strStatus
                 ' Page order in the output is Part A, then Part B, then 12BA. The merged file
@@ -221,6 +222,7 @@ Err_Handler:
         Cursor = Cursors.Default
         Exit Sub
 Err_Handler:
+        If store IsNot Nothing Then store.Close()
         MsgBox(Err.Description, vbInformation)
     End Sub
 
@@ -245,6 +247,8 @@ Err_Handler:
         Dim CertificateParser As X509CertificateParser = New X509CertificateParser()
         Dim Chain As Org.BouncyCastle.X509.X509Certificate() = New Org.BouncyCastle.X509.X509Certificate() {CertificateParser.ReadCertificate(cert.RawData)}
         Dim strFileSigned1Page As String = ""
+        Dim outStream As FileStream = Nothing
+        Dim strPartialFile As String = ""
 
         reader = New PdfReader(CertificateToSign)
         pagesCount = reader.NumberOfPages
@@ -255,6 +259,8 @@ Err_Handler:
                 ' four-character extension for the Substring to cut it off.
                 Dim newCertificate As FileStream = New FileStream(SignedCertificate.Substring(0, SignedCertificate.Length - 4) + sharedi.ToString + ".pdf", FileMode.Create,
                                               FileAccess.Write)
+                outStream = newCertificate
+                strPartialFile = newCertificate.Name
 
                 If strPasswordToSet <> "" Then
                     signer = PdfStamper.CreateSignature(reader, newCertificate,
@@ -360,6 +366,8 @@ Err_Handler:
 
                     Dim newCertificate As FileStream = New FileStream(SignedCertificate, FileMode.Create,
                                               FileAccess.Write)
+                    outStream = newCertificate
+                    strPartialFile = newCertificate.Name
 
                     If strPasswordToSet <> "" Then
                         signer = PdfStamper.CreateSignature(reader, newCertificate,
@@ -443,6 +451,7 @@ Err_Handler:
         Next
         reader.Close()
         reader.Dispose()
+        strPartialFile = ""
 
         ' Only the file for the last page carries every signature. The earlier numbered files are
         ' deleted and the last one is renamed to the requested name.
@@ -492,6 +501,12 @@ Err_Handler:
         signer.Dispose()
 
 Exit_Handler:
+        If CreateSignatureAllPages = False Then
+            On Error Resume Next
+            If outStream IsNot Nothing Then outStream.Close()
+            If reader IsNot Nothing Then reader.Close()
+            If strPartialFile <> "" Then File.Delete(strPartialFile)
+        End If
         Exit Function
 Err_Handler:
         CreateSignatureAllPages = False
@@ -507,6 +522,7 @@ Err_Handler:
         Dim document As iTextSharp.text.Document = Nothing
         Dim copy As iTextSharp.text.pdf.PdfCopy = Nothing
         Dim importedPage As iTextSharp.text.pdf.PdfImportedPage = Nothing
+        Dim outputStream As System.IO.FileStream = Nothing
 
         Try
             strFilePath = File1
@@ -517,7 +533,8 @@ Err_Handler:
             ' The output starts with the size of page 1 of the first file. FileMode.Create
             ' overwrites any existing merged file.
             document = New iTextSharp.text.Document(reader.GetPageSizeWithRotation(1))
-            copy = New iTextSharp.text.pdf.PdfCopy(document, New System.IO.FileStream(outPdf, System.IO.FileMode.Create))
+            outputStream = New System.IO.FileStream(outPdf, System.IO.FileMode.Create)
+            copy = New iTextSharp.text.pdf.PdfCopy(document, outputStream)
             document.Open()
             Dim i As Integer
 
@@ -567,6 +584,8 @@ Err_Handler:
         Catch ex As Exception
             Throw ex
         Finally
+            If reader IsNot Nothing Then reader.Close()
+            If outputStream IsNot Nothing Then outputStream.Close()
         End Try
     End Sub
 
