@@ -135,11 +135,7 @@ Partial Public Class frmForm16TRACESFY1819
             ' Uses the same year-first layout as the Annexure II date, here taken from field 20.
             dr16AnnexureI("TaxDepositedDate") = CDate((Microsoft.VisualBasic.Strings.Right(Trim(FVUFields(20)), 2) & "/" & Mid(Trim(FVUFields(20)), 6, 2) & "/" & Microsoft.VisualBasic.Strings.Left(Trim(FVUFields(20)), 4))).ToString("dd-MM-yyyy")
             dr16AnnexureI("BookingStatus") = FVUFields(21)
-            If FVUFields(22) = "" Then
-                dr16AnnexureI("CertificateNo") = FVUFields(30)
-            Else
-                dr16AnnexureI("CertificateNo") = FVUFields(22)
-            End If
+            dr16AnnexureI("CertificateNo") = FVUFields(30)
             dr16AnnexureI("FormType") = strFormType
             dr16AnnexureI("DeducteePAN") = FVUFields(1)
             dtAnnexureI.Rows.Add(dr16AnnexureI)
