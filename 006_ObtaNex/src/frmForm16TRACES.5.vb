@@ -208,6 +208,9 @@ Partial Public Class frmForm16TRACES
         ' per-employee details on the screen.
         strSql = "Select * From TDS_TRACES_Certificate_Info_16 Where AssesseeNo =" & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(Strings.Left(Me.txtAY.Text, 4), "'", "''") & "' And FormType='16' And CertificateNo='" & Replace(txtCertificateNo.Text, "'", "''") & "'"
         CheckDatabaseConnection()
+        txtEmployeeName.Text = ""
+        txtEmployeePAN.Text = ""
+        txtEmployeeAddress.Text = ""
         If blnIsMySql = False Then
             Dim rsDetail As SqlClient.SqlDataReader
             rsDetail = GetReader(strSql)
