@@ -32,8 +32,8 @@ Partial Public Class frmForm16TRACES
         ' form keeps whatever it showed before.
         If cboCertificateList.SelectedIndex = -1 Or strPAN = "" Then Exit Sub
         Dim strQuery As String
-        Dim DR As SqlDataReader
-        Dim DR1 As MySqlDataReader
+        Dim DR As SqlDataReader = Nothing
+        Dim DR1 As MySqlDataReader = Nothing
         Dim i As Integer
         ' Single quotes are doubled so the PAN can sit inside a quoted SQL literal. For example,
         ' O'X becomes O''X.
@@ -284,6 +284,8 @@ Lab:
 L1:
         ' The message names the form and the method so the source of the error can be told apart
         ' from other loaders.
+        If Not DR Is Nothing AndAlso Not DR.IsClosed Then DR.Close()
+        If Not DR1 Is Nothing AndAlso Not DR1.IsClosed Then DR1.Close()
         MsgBox("Error at frmForm16Traces : LoadForm16PartB " & vbCrLf & Err.Description, MsgBoxStyle.Information)
         ' Resume clears the pending error and continues at Lab. Without it, the error state would
         ' remain after the handler.
