@@ -369,7 +369,7 @@ Partial Public Class frmForm16TRACES
             ' This is reached only if no pass raised an error in this method, because any error
             ' jumps to L1 and skips merging and signing. Errors inside Populate16Traces are
             ' absorbed there.
-            txtStatus.Text = tempStatus & Environment.NewLine & cboCertificateList.Items.Count.ToString & " Certificates Exported Successfully at " & strMainPath & Environment.NewLine
+            txtStatus.Text = tempStatus & Environment.NewLine & (cboCertificateList.Items.Count - Math.Max(intStartCertificateNo, 0)).ToString & " Certificates Exported Successfully at " & strMainPath & Environment.NewLine
             ' All paths come from txtPath, so the values left by the last pass hold for every
             ' certificate.
             MergeAndSignCertificate(strTracesPartAPath, strMainPath, str12BAPath, strMergeForm16Path, strSignedForm16Path)
