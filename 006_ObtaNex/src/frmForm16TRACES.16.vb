@@ -70,6 +70,7 @@ Partial Public Class frmForm16TRACES
         ' no matching Part A file is skipped and not counted.
         For Fileno As Integer = 0 To strPartBFileList.Length - 1
             full12BAPath = ""
+            str12BAFileName = ""
             If strPartBFileList(Fileno) Is Nothing Then
                 Exit For
             Else
