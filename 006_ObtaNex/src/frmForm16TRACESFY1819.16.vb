@@ -223,7 +223,8 @@ Err_Handler:
         Exit Sub
 Err_Handler:
         If store IsNot Nothing Then store.Close()
-        MsgBox(Err.Description, vbInformation)
+        ' Raised on to MergeAndSignCertificate, which shows it instead of reporting success.
+        Err.Raise(Err.Number, Err.Source, Err.Description)
     End Sub
 
     Public Function CreateSignatureAllPages(ByVal CertificateToSign As String, ByVal SignedCertificate As String, ByVal SignatureReason As String, ByVal SignatureContact As String, ByVal SignatureLocation As String, ByVal WaterMark As String, ByVal SignatureAllPages As Boolean, Optional strPasswordToSet As String = "", Optional cert As X509Certificate2 = Nothing) As Boolean
