@@ -205,8 +205,7 @@ Partial Public Class frmForm16TRACES
 
             Dim DtAllow As New DataTable
 
-            ' Deleting before selecting leaves an empty table with the right columns for the rows
-            ' added below.
+            ' The delete runs on the first salary row only, so the rows added for later rows stay.
             strAdd = "Delete From TDS_TRACES_Form16_Deduction10_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & EscapeSqlText(Strings.Left(txtAY.Text, 4)) & "' And  FormType='16'  And DeducteePAN ='" & EscapeSqlText(strPAN) & "' And CertificateNo='" & EscapeSqlText(strCertNo) & "'"
             RunSql(strAdd)
 
@@ -558,10 +557,12 @@ Partial Public Class frmForm16TRACES
             ' Gross80CCE is the sum of the investment rows built above, so the Part B row is saved
             ' only after them.
             rwCntr("Gross80CCE") = Math.Round(dblTotIncom80C, 2)
-            ' The Part B row is added and saved once per receipt row, after its investment details
-            ' are known.
-            dtCntr.Rows.Add(rwCntr)
-            UpdateDataSet(strSelectPartB, dtCntr)
+            ' The Part B row is added and saved by the first receipt row, after its investment
+            ' details are known; a later receipt row finds it already in the table.
+            If rwCntr.RowState = DataRowState.Detached Then
+                dtCntr.Rows.Add(rwCntr)
+                UpdateDataSet(strSelectPartB, dtCntr)
+            End If
 
             '' *******************************For Aggregate VI-A Details****************
 
