@@ -1,5 +1,7 @@
-' Form 16 TRACES, older screen: a payment line carrying both the book-entry (Annexure I) details and
-' the challan (Annexure II) tax deposited keeps the certificate number on its Annexure I row.
+' Form 16 TRACES: on the older screen a payment line carrying both the book-entry (Annexure I) details
+' and the challan (Annexure II) tax deposited keeps the certificate number on its Annexure I row; on
+' the FY 2018-19 screen Part B fills from an annual salary computation holding two salary rows of the
+' employee.
 Public Class Form16TracesAnnexureTests
     <Fact>
     Public Sub Form16TracesOld_BookEntryRowKeepsTheCertificateNo()
@@ -27,5 +29,43 @@ Public Class Form16TracesAnnexureTests
         End Try
         Assert.Contains("Certificated Imported Successfully from the file", Ui.Messages)
         Assert.Equal("TRACESBIN1|4500", CStr(Sql("Select Concat(CertificateNo, '|', TaxDeposited) From TDS_TRACES_AnnexureI_BIN_Details_16 Where AssesseeNo=" & no)))
+    End Sub
+
+    <Fact>
+    Public Sub Form16Traces_PartBFilledFromComputationWithTwoSalaryRows()
+        Dim no = NewAssessee()
+        Dim fy = SaveSalaryYear(59800)
+        ' A second salary row of the same employee, saved in the annual salary computation (F12).
+        Dim annual = OpenForm("frmAnnualSalaryComputationFY1819")
+        Ui.Run(Sub()
+                   Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(annual, "sprEntry_Sheet1")
+                   sheet.Cells(0, 1).Value = "EMPLOYEE ONE"
+                   sheet.Cells(1, 1).Value = "Others"
+                   sheet.Cells(2, 1).Value = "AAAPE1234E"
+                   sheet.Cells(4, 1).Value = "01/04/" & fy.Substring(0, 4)
+                   sheet.Cells(5, 1).Value = "31/03/" & fy.Substring(5, 4)
+                   sheet.Cells(6, 1).Value = 300000
+                   Click(annual, "btnF5_Click")
+               End Sub)
+        Dim text = TracesFile(no, fy, "TRACESTWO1")
+        Ui.Run(Sub() Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form16TRACESFY1819ToolStripMenuItem").PerformClick())
+        Dim f = OpenForm("frmForm16TRACESFY1819")
+        Dim before = Ui.DialogHandler
+        Ui.DialogHandler = Function(d As Form) AnswerFileDialog(d, text, "Open") OrElse before(d)
+        Try
+            Ui.Run(Sub() Click(f, "btnImportFile_Click"))
+        Finally
+            Ui.DialogHandler = before
+            File.Delete(text)
+        End Try
+        Ui.Messages.Clear()
+        Ui.Run(Sub()
+                   Field(Of ComboBox)(f, "cboCertificateList").SelectedIndex = 0
+                   Field(Of CheckBox)(f, "chkFillFromComputation").Checked = True
+                   Click(f, "btnFillPartBSelected_Click")
+                   f.Close()
+               End Sub)
+        Assert.Equal({"Part B Filled Successfully for selected employee (provided PAN is Valid)"}, Ui.Messages)
+        Assert.Equal("900000", CStr(Sql("Select SalaryA From TDS_TRACES_Form_16New_PartB Where AssesseeNo=" & no & " And CertificateNo='TRACESTWO1'")))
     End Sub
 End Class
