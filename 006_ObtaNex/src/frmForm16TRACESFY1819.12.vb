@@ -217,7 +217,7 @@ Partial Public Class frmForm16TRACESFY1819
             '****************************************************************************
             '****************************************************************************
             strSql = "Delete From TDS_TRACES_Form16New_ChapVIA_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAYSql & "'  And FormType ='" & strFormTypeSql & "' And CertificateNo='" & strCertNoSql & "'"
-            Call RunSql(strSql)
+            If lngSalaryCtr = 0 Then Call RunSql(strSql)
             '--------------------------------------------------------------------
             '***Insert Record
             '--------------------------------------------------------------------
@@ -550,7 +550,7 @@ Partial Public Class frmForm16TRACESFY1819
             '***Delete Record if already exist
             '-----------------------------------------------------------------'---
             strSql = "Delete From TDS_TRACES_Form16New_OtherDeduction10_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAYSql & "'  And FormType ='" & strFormTypeSql & "' And CertificateNo='" & strCertNoSql & "'"
-            Call RunSql(strSql)
+            If lngSalaryCtr = 0 Then Call RunSql(strSql)
             '--------------------------------------------------------------------
             '***Insert Record
             '--------------------------------------------------------------------
