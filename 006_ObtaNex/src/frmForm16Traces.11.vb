@@ -207,7 +207,7 @@ Partial Public Class frmForm16TRACES
 
             ' The delete runs on the first salary row only, so the rows added for later rows stay.
             strAdd = "Delete From TDS_TRACES_Form16_Deduction10_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & EscapeSqlText(Strings.Left(txtAY.Text, 4)) & "' And  FormType='16'  And DeducteePAN ='" & EscapeSqlText(strPAN) & "' And CertificateNo='" & EscapeSqlText(strCertNo) & "'"
-            RunSql(strAdd)
+            If lngTDSSalRecNo = 0 Then RunSql(strAdd)
 
             strSelect = "Select * From TDS_TRACES_Form16_Deduction10_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & EscapeSqlText(Strings.Left(txtAY.Text, 4)) & "' And  FormType='16'  And DeducteePAN ='" & EscapeSqlText(strPAN) & "' And CertificateNo='" & EscapeSqlText(strCertNo) & "'"
             DtAllow = GetTable(strSelect)
@@ -317,7 +317,7 @@ Partial Public Class frmForm16TRACES
             ' certificate number. They clear and reload other-income rows for this PAN and AY
             ' under every certificate.
             strAdd = "Delete From TDS_TRACES_Form16_Other_Income_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & EscapeSqlText(Strings.Left(txtAY.Text, 4)) & "' And  FormType='16'  And DeducteePAN ='" & EscapeSqlText(strPAN) & "'"
-            RunSql(strAdd)
+            If lngTDSSalRecNo = 0 Then RunSql(strAdd)
 
             strSelect = "Select * From TDS_TRACES_Form16_Other_Income_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & EscapeSqlText(Strings.Left(txtAY.Text, 4)) & "' And  FormType='16'  And DeducteePAN ='" & EscapeSqlText(strPAN) & "'"
             dtVIADed = GetTable(strSelect)
@@ -434,7 +434,7 @@ Partial Public Class frmForm16TRACES
             dblTotIncom80C = 0
 
             strAdd = "Delete From TDS_TRACES_Form16_Investment_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & EscapeSqlText(Strings.Left(txtAY.Text, 4)) & "' And  FormType='16'  And DeducteePAN ='" & EscapeSqlText(strPAN) & "' And CertificateNo='" & EscapeSqlText(strCertNo) & "'"
-            RunSql(strAdd)
+            If lngTDSSalRecNo = 0 Then RunSql(strAdd)
 
             strSelect = "Select * From TDS_TRACES_Form16_Investment_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & EscapeSqlText(Strings.Left(txtAY.Text, 4)) & "' And  FormType='16'  And DeducteePAN ='" & EscapeSqlText(strPAN) & "' And CertificateNo='" & EscapeSqlText(strCertNo) & "'"
             dtVIA = GetTable(strSelect)
@@ -569,7 +569,7 @@ Partial Public Class frmForm16TRACES
             Dim dtAggVIADed As DataTable
 
             strAdd = "Delete From TDS_TRACES_Form16_ChapVIA_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & EscapeSqlText(Strings.Left(txtAY.Text, 4)) & "' And  FormType='16'  And DeducteePAN ='" & EscapeSqlText(strPAN) & "' And CertificateNo='" & EscapeSqlText(strCertNo) & "'"
-            RunSql(strAdd)
+            If lngTDSSalRecNo = 0 Then RunSql(strAdd)
 
             strSelect = "Select * From TDS_TRACES_Form16_ChapVIA_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & EscapeSqlText(Strings.Left(txtAY.Text, 4)) & "' And  FormType='16'  And DeducteePAN ='" & EscapeSqlText(strPAN) & "' And CertificateNo='" & EscapeSqlText(strCertNo) & "'"
             dtAggVIADed = GetTable(strSelect)
