@@ -137,7 +137,7 @@ Partial Public Class frmForm16TRACES
             '** Form 16 Deduction 10 Details
             Dim dtPartDeduction10 As DataTable = New DataTable
             strSQLQueryPartB = "Delete From TDS_TRACES_Form16_Deduction10_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & Strings.Left(txtAY.Text, 4) & "' And  FormType='16'  And DeducteePAN ='" & strPAN & "' And CertificateNo='" & strCertNo & "'"
-            Connect.RunSql(strSQLQueryPartB)
+            If lngMaxRecNo = 0 Then Connect.RunSql(strSQLQueryPartB)
             strSQLQueryPartB = "Select * From TDS_TRACES_Form16_Deduction10_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & Strings.Left(txtAY.Text, 4) & "' And  FormType='16'  And DeducteePAN ='" & strPAN & "' And CertificateNo='" & strCertNo & "'"
             dtPartDeduction10 = Connect.GetTable(strSQLQueryPartB)
 
@@ -203,7 +203,7 @@ Partial Public Class frmForm16TRACES
             Dim rowOtherIncome As DataRow
 
             strSQLQueryPartB = "Delete From TDS_TRACES_Form16_Other_Income_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & Strings.Left(txtAY.Text, 4) & "' And  FormType='16'  And DeducteePAN ='" & strPAN & "'"
-            Connect.RunSql(strSQLQueryPartB)
+            If lngMaxRecNo = 0 Then Connect.RunSql(strSQLQueryPartB)
             strSQLQueryPartB = "Select * From TDS_TRACES_Form16_Other_Income_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & Strings.Left(txtAY.Text, 4) & "' And  FormType='16'  And DeducteePAN ='" & strPAN & "'"
             dtPartOtherIncome = New DataTable
             dtPartOtherIncome = Connect.GetTable(strSQLQueryPartB)
@@ -288,7 +288,7 @@ Partial Public Class frmForm16TRACES
             Dim rowInvest As DataRow
 
             strSQLQueryPartB = "Delete From TDS_TRACES_Form16_Investment_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & Strings.Left(txtAY.Text, 4) & "' And  FormType='16'  And DeducteePAN ='" & strPAN & "' And CertificateNo='" & strCertNo & "'"
-            Connect.RunSql(strSQLQueryPartB)
+            If lngMaxRecNo = 0 Then Connect.RunSql(strSQLQueryPartB)
             strSQLQueryPartB = "Select * From TDS_TRACES_Form16_Investment_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & Strings.Left(txtAY.Text, 4) & "' And  FormType='16'  And DeducteePAN ='" & strPAN & "' And CertificateNo='" & strCertNo & "'"
             dtPartInvest = New DataTable
             dtPartInvest = Connect.GetTable(strSQLQueryPartB)
@@ -382,7 +382,7 @@ Partial Public Class frmForm16TRACES
             Dim rowChapVIA As DataRow
 
             strSQLQueryPartB = "Delete From TDS_TRACES_Form16_ChapVIA_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & Strings.Left(txtAY.Text, 4) & "' And  FormType='16'  And DeducteePAN ='" & strPAN & "' And CertificateNo='" & strCertNo & "'"
-            Connect.RunSql(strSQLQueryPartB)
+            If lngMaxRecNo = 0 Then Connect.RunSql(strSQLQueryPartB)
             strSQLQueryPartB = "Select * From TDS_TRACES_Form16_ChapVIA_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & Strings.Left(txtAY.Text, 4) & "' And  FormType='16'  And DeducteePAN ='" & strPAN & "' And CertificateNo='" & strCertNo & "'"
             dtPartChapVIA = New DataTable
             dtPartChapVIA = Connect.GetTable(strSQLQueryPartB)
