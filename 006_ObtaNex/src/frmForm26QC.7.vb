@@ -126,8 +126,12 @@ Partial Public Class frmForm26QC
         Dim TotalAmt As Double
         Dim Div As Double
         ' CDbl throws on empty or non-numeric text, which stops the fill before any amount field
-        ' is touched.
-        TotalAmt = CDbl(txtTotalAmtPaid.Text)
+        ' is touched; the driver is closed by the Finally below.
+        Try
+            TotalAmt = CDbl(txtTotalAmtPaid.Text)
+        Catch
+            Exit Sub
+        End Try
         ' Splits the total paid into Indian place-value parts, each picked in its own dropdown.
         ' For example, 12345678 gives 1 crore, 23 lakh, 45 thousand, then 6 hundreds, 7 tens and 8
         ' ones.
