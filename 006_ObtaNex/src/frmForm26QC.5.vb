@@ -1,6 +1,8 @@
 Partial Public Class frmForm26QC
     Inherits System.Windows.Forms.Form
 
+    Private blnSaveFailed As Boolean
+
     Private Sub LoadForm26QCDetails()
         ' On any error the message is shown and the grid keeps whatever rows were filled before
         ' the failure.
@@ -382,11 +384,13 @@ err_Renamed:
         On Error GoTo Err_Renamed
         ' The button stays disabled while saving, so a second click cannot start another save.
         btnSave.Enabled = False
-        ' The header record is saved before the payment rows.
+        ' The header record is saved before the payment rows. Both show their own error box and
+        ' set blnSaveFailed, so the success message appears only when neither failed.
+        blnSaveFailed = False
         SaveForm26QC()
         SaveForm26QCDetails()
         btnSave.Enabled = True
-        MsgBox("Data Saved Successfully")
+        If Not blnSaveFailed Then MsgBox("Data Saved Successfully")
 Err_Exit:
         btnSave.Enabled = True
         Exit Sub
