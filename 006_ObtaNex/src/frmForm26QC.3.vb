@@ -349,9 +349,10 @@ L1:     MsgBox("Error at frmForm26QC: checkForm26QCDetailsTable " & vbCrLf & Err
         DT.Rows.Add(DR)
         Connect.UpdateDataSet(strSQL, DT)
 L0:     Exit Sub
-' The error is shown but not raised again, so the caller cannot tell that the save failed. If the
-' insert fails here, the delete above has already run.
+' The error is shown but not raised again; blnSaveFailed tells the caller that the save failed. If
+' the insert fails here, the delete above has already run.
 L1:     MsgBox("Error at frmForm26QC : SaveForm26QC " & vbCrLf & Err.Description, MsgBoxStyle.Information)
+        blnSaveFailed = True
         Resume L0
     End Sub
 
@@ -392,6 +393,7 @@ L0:     Exit Sub
 ' As in SaveForm26QC, the error is only shown. By this point the earlier delete may already have
 ' removed the month's rows.
 L1:     MsgBox("Error at frmForm26QC : SaveForm26QCDetails " & vbCrLf & Err.Description, MsgBoxStyle.Information)
+        blnSaveFailed = True
         Resume L0
     End Sub
 
