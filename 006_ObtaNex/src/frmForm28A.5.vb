@@ -3,6 +3,8 @@ Imports CrystalDecisions.Shared
 Partial Public Class frmForm28A
     Inherits System.Windows.Forms.Form
 
+    Private blnSaveFailed As Boolean
+
     ''' <summary>
     ''' Selecting all on focus lets typing replace the whole value instead of inserting into it. The
     ''' same pattern is used for every entry box below.
@@ -140,16 +142,18 @@ Partial Public Class frmForm28A
     End Sub
 
     Private Sub btnSave_Click(sender As Object, e As System.EventArgs) Handles btnSave.Click
-        ' The saves run in order: main record, share incomes, then profit-and-gain rows. An error
-        ' in one skips the later saves and the success message and goes straight to the error box.
+        ' The saves run in order: main record, share incomes, then profit-and-gain rows. Each shows
+        ' its own error box and sets blnSaveFailed, so the success message appears only when none
+        ' failed.
         On Error GoTo L1
         btnSave.Enabled = False
+        blnSaveFailed = False
         SaveForm28A()
         SaveForm28AShareIncome()
         SaveForm28APG()
         btnSave.Enabled = True
 
-        MsgBox("Data Saved Successfully")
+        If Not blnSaveFailed Then MsgBox("Data Saved Successfully")
 L0:
         Exit Sub
 L1:
