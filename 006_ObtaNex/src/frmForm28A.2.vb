@@ -401,12 +401,13 @@ Err_Handler:
         dstable.Rows.Add(drRowSelected)
 
         RunSql("delete From TDS_Form28A Where AssesseeNo = " & lnAssesseeNo.ToString & "")
-        UpdateDataSet(strSQL, dstable)
+        If Not UpdateDataSet(strSQL, dstable) Then blnSaveFailed = True
 
     Exit_Err:
         Exit Sub
     Err_Handler:
         MsgBox("Error at frmForm28A : SaveForm28A " & vbCrLf & Err.Description, MsgBoxStyle.Information)
+        blnSaveFailed = True
         Resume Exit_Err
     End Sub
 
