@@ -49,12 +49,13 @@ Partial Public Class frmForm28A
             DtSource.Rows.Add(Dr)
         Next
 
-        Connect.UpdateDataSet(lsSQL, DtSource)
+        If Not Connect.UpdateDataSet(lsSQL, DtSource) Then blnSaveFailed = True : GoTo RestoreRows
 
 ErrExit:
         Exit Sub
 ErrHand:
         MsgBox("Error at frmForm28A : SaveForm28AShareIncome " & vbCrLf & Err.Description, MsgBoxStyle.Information)
+        blnSaveFailed = True
         If lbValue Then Resume RestoreRows
         Resume ErrExit
 RestoreRows:
@@ -107,12 +108,13 @@ RestoreRows:
             DtSource.Rows.Add(Dr)
         Next
 
-        Connect.UpdateDataSet(lsSQL, DtSource)
+        If Not Connect.UpdateDataSet(lsSQL, DtSource) Then blnSaveFailed = True : GoTo RestoreRows
 
 ErrExit:
         Exit Sub
 ErrHand:
         MsgBox("Error at frmForm28A : SaveForm28APG " & vbCrLf & Err.Description, MsgBoxStyle.Information)
+        blnSaveFailed = True
         If lbValue Then Resume RestoreRows
         Resume ErrExit
 RestoreRows:
