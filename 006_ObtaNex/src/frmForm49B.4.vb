@@ -515,6 +515,7 @@ L1:
 L0:
         Exit Sub
 L1:
+        btnSave.Enabled = True
         MsgBox("Error at frmForm49B : btnSave_Click " & vbCrLf & Err.Description, MsgBoxStyle.Information)
         Resume L0
     End Sub
