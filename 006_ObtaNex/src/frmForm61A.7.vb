@@ -120,6 +120,7 @@ L0:
         Me.Cursor = Cursors.Default
         Exit Sub
 Err:
+        btnSave.Enabled = True
         MsgBox("Error at frmForm61A : btnSave_Click " & vbCrLf & Err.Description, MsgBoxStyle.Information)
         Resume L0
     End Sub
