@@ -61,7 +61,8 @@ Partial Public Class frmITR1
         btnSave.Enabled = True
 
 L0:     Exit Sub
-L1:     MsgBox("Error at frmITR1 : btnSave_Click " & vbCrLf & Err.Description, MsgBoxStyle.Information) : Resume L0
+L1:     btnSave.Enabled = True
+        MsgBox("Error at frmITR1 : btnSave_Click " & vbCrLf & Err.Description, MsgBoxStyle.Information) : Resume L0
     End Sub
 
     ''' <summary>
