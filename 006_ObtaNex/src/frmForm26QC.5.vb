@@ -410,6 +410,7 @@ Err_Renamed:
         Dim pageMargins As CrystalDecisions.Shared.PageMargins
         ' A new report document is created each time, so values from an earlier preview or print
         ' are not carried over.
+        If ReportToView IsNot Nothing Then ReportToView.Dispose()
         ReportToView = Nothing
         ReportToView = New CrystalDecisions.CrystalReports.Engine.ReportDocument
         ReportToView.Load(Application.StartupPath + "\Reports\Form26QC.rpt", CrystalDecisions.Shared.OpenReportMethod.OpenReportByDefault)
