@@ -238,6 +238,7 @@ ErrPart:
 		End If
 		
 		' A fresh report document is made on each preview.
+		If ReportToView IsNot Nothing Then ReportToView.Dispose()
 		ReportToView = Nothing
 		ReportToView = New CrystalDecisions.CrystalReports.Engine.ReportDocument
 		ReportToView.Load(Application.StartupPath & "\Reports\Form26QD.rpt", CrystalDecisions.Shared.OpenReportMethod.OpenReportByDefault)
