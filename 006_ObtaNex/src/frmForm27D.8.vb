@@ -229,6 +229,7 @@ L1:
             blnMarginChange = False
         End If
 
+        If ReportToView IsNot Nothing Then ReportToView.Dispose()
         ReportToView = Nothing
         ReportToView = New ReportDocument
         ReportToView.Load(Application.StartupPath & "\Reports\Form27D.rpt")
