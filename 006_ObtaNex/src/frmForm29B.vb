@@ -26,6 +26,7 @@ Public Class frmForm29B
         End If
         ' A fresh ReportDocument is built on each click, so fields filled by an earlier preview do
         ' not carry over.
+        If ReportToView IsNot Nothing Then ReportToView.Dispose()
         ReportToView = Nothing
         ReportToView = New ReportDocument
         strReportFilePath = Application.StartupPath & "\Reports\Form29B.rpt"
