@@ -83,6 +83,23 @@ Public Class ChallanTests
         CloseForm("frmPrint")
         CloseForm(form)
     End Sub
+
+    ' The first state of the statement's state lists is saved under its own name.
+    <Theory>
+    <InlineData("ChallancumReturn26QCToolStripMenuItem_Click", "frmForm26QC", "TDS_Form26QC", "txtLandlordPAN", "LandlordPAN", "cboTenantState", "TenantState")>
+    <InlineData("challan26QD_Click", "frmForm26QD", "TDS_Form26QD", "txtPayeePAN", "PayeePAN", "cboPayeeState", "PayeeState")>
+    Public Sub ChallanCumStatement_SavesTheFirstStateByItsName(menu As String, form As String, table As String, panBox As String, column As String, stateBox As String, stateColumn As String)
+        Dim no = TheAssessee()
+        Dim f = OpenByMenu(menu, form)
+        Dim payee = "ABCPS" & (DateTime.Now.Ticks Mod 10000).ToString("0000") & "Q"
+        Ui.Run(Sub()
+                   SetText(f, panBox, payee)
+                   Field(Of ComboBox)(f, stateBox).SelectedIndex = 0
+                   Press(f, "btnSave")
+               End Sub)
+        Assert.Equal("ANDAMAN AND NICOBAR ISLANDS", CStr(Sql("Select " & stateColumn & " from " & table & " where AssesseeNo=" & no & " and " & column & "='" & payee & "'")))
+        CloseForm(form)
+    End Sub
 End Class
 
 ' The e-payment buttons of 26QC and 26QD run their handlers: in the expired demo the
