@@ -41,6 +41,23 @@ Public Class StaticFormTests
         CloseForm("frmForm27C")
     End Sub
 
+    ' Form 29B reopened shows the signing accountant saved before, so saving it again keeps him.
+    <Fact>
+    Public Sub Form29B_KeepsTheSignedAccountantWhenSavedAgain()
+        Dim no = TheAssessee()
+        Dim accountant = "CA " & DateTime.Now.Ticks
+        Dim f = OpenByMenu("Form29BToolStripMenuItem_Click", "frmForm29B")
+        Ui.Run(Sub()
+                   SetText(f, "cmbName", accountant)
+                   Press(f, "btnSave")
+               End Sub)
+        CloseForm("frmForm29B")
+        f = OpenByMenu("Form29BToolStripMenuItem_Click", "frmForm29B")
+        Ui.Run(Sub() Press(f, "btnSave"))
+        Assert.Equal(accountant, CStr(Sql("Select cmbName From TDS_Form29B Where AssesseeNo=" & no)))
+        CloseForm("frmForm29B")
+    End Sub
+
     <Fact>
     Public Sub Form36Old_OpensInsideTheMainWindowAndSaves()
         Dim no = TheAssessee()
