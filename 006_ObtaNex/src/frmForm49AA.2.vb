@@ -390,17 +390,17 @@ PROC_ERR:
             dr("Status") = "Truts"
         End If
 
-        ' These flags are only ever set to True here. Clearing a box does not write False, so a
-        ' stored True stays.
-        If chkSalary.Checked = True Then dr("SalEmp") = True
+        ' Each flag is written from its box: True when ticked, False when not, so clearing a box
+        ' also clears a stored True.
+        dr("SalEmp") = chkSalary.Checked
 
-        If chkBusiness.Checked = True Then dr("BusiIncome") = True
-        If chkHouse.Checked = True Then dr("HouseIncome") = "True"
-        If chkCapitalGain.Checked = True Then dr("CapitailIncome") = True
+        dr("BusiIncome") = chkBusiness.Checked
+        dr("HouseIncome") = chkHouse.Checked
+        dr("CapitailIncome") = chkCapitalGain.Checked
 
-        If chkOtherSource.Checked = True Then dr("OtherSourceIncome") = True
+        dr("OtherSourceIncome") = chkOtherSource.Checked
 
-        If chkNoIncone.Checked = True Then dr("Noincome") = True
+        dr("Noincome") = chkNoIncone.Checked
         ' DOB and VerifyDate take the masked text as entered into nvarchar(10) columns. No date
         ' parsing or validation happens here.
         dr("DOB") = mskDOB.Text
