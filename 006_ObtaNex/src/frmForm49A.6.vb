@@ -555,6 +555,7 @@ Partial Friend Class frmForm49A
         cb.EndText()
         document.Close()
         fs.Close()
+        reader.Close()
         Exit Sub
 L1:
         MsgBox("PopulatePANPDF2 : " & Err.Description)
@@ -667,6 +668,10 @@ L2:
 
             ' Dropping the previous report first means the preview always shows a freshly loaded
             ' and populated report.
+            If Report.ReportToView IsNot Nothing Then
+                Report.ReportToView.Close()
+                Report.ReportToView.Dispose()
+            End If
             Report.ReportToView = Nothing
             Report.ReportToView = New CrystalDecisions.CrystalReports.Engine.ReportDocument
             Report.ReportToView.Load(Application.StartupPath & "\Reports\Form49A.rpt", CrystalDecisions.Shared.OpenReportMethod.OpenReportByDefault)
