@@ -31,6 +31,10 @@ Public Class frmForm35
         ' raises an overflow above 32767, and the handler below catches it.
         If blnMarginChange Then Report.AddUpdateMargin("Form35", CShort(Val(txtLeft.Text)), CShort(Val(txtTop.Text)))
 
+        If Report.ReportToView IsNot Nothing Then
+            Report.ReportToView.Close()
+            Report.ReportToView.Dispose()
+        End If
         Report.ReportToView = Nothing
         ' A fresh ReportDocument is built each time and loaded before Populate35, because
         ' SetDataSource and the text objects need the report file already loaded.
@@ -522,6 +526,10 @@ L1:
 
         ' Rebuilds the report with the same steps as the preview handler; keep both handlers in
         ' step when changing one.
+        If Report.ReportToView IsNot Nothing Then
+            Report.ReportToView.Close()
+            Report.ReportToView.Dispose()
+        End If
         Report.ReportToView = Nothing
         Report.ReportToView = New ReportDocument
         Report.ReportToView.Load(Application.StartupPath & "\Reports\Form35.rpt")
