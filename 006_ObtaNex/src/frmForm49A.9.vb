@@ -226,6 +226,10 @@ Err_Handler:
 
         ' A fresh ReportDocument is created each time, so section suppression and text set by an
         ' earlier preview do not carry over.
+        If ReportToView IsNot Nothing Then
+            ReportToView.Close()
+            ReportToView.Dispose()
+        End If
         ReportToView = Nothing
         ReportToView = New ReportDocument
         ReportToView.Load(Application.StartupPath & "\Reports\Form49AAnnexure.rpt")
