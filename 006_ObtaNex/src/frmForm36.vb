@@ -421,6 +421,10 @@ ErrPart:
         If blnMarginCHange = True Then
             Report.AddUpdateMargin("Form36", Val(txtLeft.Text), Val(txtTop.Text))
         End If
+        If Report.ReportToView IsNot Nothing Then
+            Report.ReportToView.Close()
+            Report.ReportToView.Dispose()
+        End If
         Report.ReportToView = Nothing
         Report.ReportToView = New CrystalDecisions.CrystalReports.Engine.ReportDocument
         Report.ReportToView.Load(Application.StartupPath & "\Reports\Form36.rpt", CrystalDecisions.Shared.OpenReportMethod.OpenReportByDefault)
