@@ -499,8 +499,8 @@ ErrPart:
         If Dtabase.Rows.Count = 0 Then
             Dtabase.Rows.Add(Dtrow)
         End If
-        UpdateDataSet(Query, Dtabase)
-        MsgBox("Data Saved Successfully")
+        ' UpdateDataSet reports its own error and returns False when nothing was written.
+        If UpdateDataSet(Query, Dtabase) Then MsgBox("Data Saved Successfully")
 ExitPart:
         Exit Sub
 ErrPart:
