@@ -332,11 +332,10 @@ L1:
             dtTable.Rows.Add(drRow)
         End If
 
-        ' UpdateDataSet receives the same query that fetched the row. Any failure here or in a
-        ' column assignment jumps to L1, so the success message appears only when every earlier
-        ' step completed.
-        UpdateDataSet(strQry, dtTable)
-        MsgBox("Data Saved Successfully", MsgBoxStyle.OkOnly)
+        ' UpdateDataSet receives the same query that fetched the row. A failure in a column
+        ' assignment jumps to L1; UpdateDataSet reports its own failure and returns False. Either
+        ' way the success message appears only when the row was written.
+        If UpdateDataSet(strQry, dtTable) Then MsgBox("Data Saved Successfully", MsgBoxStyle.OkOnly)
 L0:
         Exit Sub
 L1:
