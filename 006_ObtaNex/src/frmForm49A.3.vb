@@ -697,7 +697,8 @@ L1:
             objDataTable.Rows.Add(objNewRow)
             blnNewRow = True
         End If
-        Connect.UpdateDataSet(strSQL, objDataTable)
+        ' UpdateDataSet reports its own error and returns False; the save then ends here.
+        If Not Connect.UpdateDataSet(strSQL, objDataTable) Then Exit Sub
         ' Only a first save reloads the selector, so the new CardName shows in it. The last entry
         ' is then selected.
         If blnNewRow Then
