@@ -514,7 +514,8 @@ PROC_ERR:
 
         ' This gets the same select that filled dt, so the row's columns match the query used to
         ' write it back.
-        Connect.UpdateDataSet(sSql, dt)
+        ' UpdateDataSet reports its own error and returns False; the save then ends here.
+        If Not Connect.UpdateDataSet(sSql, dt) Then Exit Sub
         If blnSave = True Then
             ' The list is rebuilt only after an insert, since an update does not add an entry.
             FillCombo()
