@@ -99,6 +99,24 @@ Public Class PanTanTests
         CloseForm("frmForm49A")
     End Sub
 
+    ' A saved 49A whose Salary tick is taken off and saved again is stored without Salary.
+    <Fact>
+    Public Sub Form49A_UntickedIncome_IsSavedUnticked()
+        Dim name = "UNTICK " & (DateTime.Now.Ticks Mod 100000).ToString()
+        Dim f = OpenByMenu("PANFormToolStripMenuItem_Click", "frmForm49A")
+        Ui.Run(Sub()
+                   Press(f, "btnNew")
+                   SetText(f, "txtAbbreviation", name)
+                   Field(Of CheckBox)(f, "chkSalary").Checked = True
+                   Press(f, "btnSave")
+                   Field(Of CheckBox)(f, "chkSalary").Checked = False
+                   Press(f, "btnSave")
+               End Sub)
+        Assert.Equal(1L, CLng(Sql("Select count(*) from TDS_Form49A where CardName='" & name & "'")))
+        Assert.Equal(0L, CLng(Sql("Select SalEmp+0 from TDS_Form49A where CardName='" & name & "'")))
+        CloseForm("frmForm49A")
+    End Sub
+
     ' A picked 49A applicant shows only its own answers, not those of the one shown before.
     <Fact>
     Public Sub Form49A_PickedApplicant_ShowsOnlyItsOwnAnswers()
