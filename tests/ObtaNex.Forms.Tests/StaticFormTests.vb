@@ -87,6 +87,41 @@ Public Class StaticFormTests
         Assert.Equal(ca, CStr(Sql("Select CAName From TDS_Form10CCC Where AssesseeNo=" & no)))
         CloseForm("frmForm10CCC")
     End Sub
+
+    ' Form 36 with the first state of its list picked saves that state's name as listed.
+    <Fact>
+    Public Sub Form36Old_FirstState_IsSavedAsItsName()
+        TheAssessee()
+        Dim appeal = "ITA " & DateTime.Now.Ticks
+        Dim f = OpenByMenu("Form36ToolStripMenuItem_Click", "frmForm36")
+        Ui.Run(Sub()
+                   SetText(f, "txtAppealNo", appeal)
+                   Field(Of ComboBox)(f, "cboState").SelectedIndex = 0
+                   Press(f, "btnSave")
+               End Sub)
+        Assert.Equal("ANDAMAN AND NICOBAR ISLANDS", CStr(Sql("Select State From TDS_Form36 Where AppealNo='" & appeal & "'")))
+        CloseForm("frmForm36")
+    End Sub
+
+    ' Form 35 saved for two assessment years is previewed with the row of the year shown only.
+    <Fact>
+    Public Sub Form35_Preview_HasOnlyTheShownYearsRow()
+        TheAssessee()
+        Dim f = OpenByMenu("Form35ToolStripMenuItem_Click", "frmForm35")
+        Ui.Run(Sub()
+                   Dim ay = Field(Of ComboBox)(f, "cboAssessmentYear")
+                   ay.SelectedIndex = 0
+                   Press(f, "btnSave")
+                   ay.SelectedIndex = 1
+                   Press(f, "btnSave")
+                   Press(f, "btnPreview")
+               End Sub)
+        Dim rpt = GetType(ObtaNex.MDIParent1).Assembly.GetType("ObtaNex.Report").GetField("ReportToView").GetValue(Nothing)
+        Dim rows = CType(Field(Of Object)(rpt, "_tables"), List(Of DataTable)).Single().Rows.Cast(Of DataRow)()
+        Assert.Equal({"2015-2016"}, rows.Select(Function(r) CStr(r("AY"))).ToArray())
+        CloseForm("frmPreview")
+        CloseForm("frmForm35")
+    End Sub
 End Class
 
 ' Form 61, the half-yearly statement of the Form 60 declarations received, from the Forms
