@@ -402,13 +402,13 @@ L1:
 
             ' Fill Father's Name
             arr = Split(frmAssesseeIndex.txtFatherName.Text, " ", 3, vbTextCompare)
-            ' With fewer than three words the higher indexes do not exist. Those errors are
-            ' skipped and the boxes keep their old text. This setting stays in force for the rest
-            ' of the procedure.
+            ' With fewer than three words the higher indexes do not exist, so the boxes for the
+            ' missing parts are cleared. Error skipping is turned on here and stays in force for
+            ' the rest of the procedure.
             On Error Resume Next
             txtFatherLastName.Text = arr(0)
-            txtFatherFirstName.Text = arr(1)
-            txtFatherMiddleName.Text = arr(2)
+            txtFatherFirstName.Text = If(UBound(arr) >= 1, arr(1), "")
+            txtFatherMiddleName.Text = If(UBound(arr) >= 2, arr(2), "")
             chkFatherName.Checked = True
         Else
             'Firm / Company
