@@ -20,12 +20,14 @@ Partial Public Class frmForm49AA
         ' Val turns a blank or non-numeric lblID into 0, so only a number is joined into the query
         ' text.
         Dim strSQL As String = "Select * From TDS_Form_No_49AA_Annexure Where ID49AA=" & Val(lblID.Text)
+        Dim rdrOpen As IDataReader = Nothing
         DataGateway.CheckDatabaseConnection()
         ' The SQL Server and MySQL branches map the same columns to the same controls. A column
         ' added to one branch must be added to the other.
         If TaxPro_TDS.blnIsMySql = False Then
             Dim dtrAnnexure As SqlClient.SqlDataReader
             dtrAnnexure = Connect.GetReader(strSQL)
+            rdrOpen = dtrAnnexure
 
             If dtrAnnexure.Read = True Then
                 txt1Type.Text = IIf(IsDBNull(dtrAnnexure!doctype), "", dtrAnnexure!doctype).ToString
@@ -48,6 +50,7 @@ Partial Public Class frmForm49AA
         Else
             Dim dtrAnnexure As MySql.Data.MySqlClient.MySqlDataReader
             dtrAnnexure = Connect.GetReaderMysql(strSQL)
+            rdrOpen = dtrAnnexure
 
             If dtrAnnexure.Read = True Then
                 txt1Type.Text = IIf(IsDBNull(dtrAnnexure!doctype), "", dtrAnnexure!doctype).ToString
@@ -68,6 +71,8 @@ L0:
         Exit Sub
 ' Any failure in the read is reported once, and Resume L0 clears the error before the sub exits.
 L1:
+        ' The reader is closed here too, so the connection is free for later commands.
+        If rdrOpen IsNot Nothing AndAlso Not rdrOpen.IsClosed Then rdrOpen.Close()
         MsgBox("Error at frmForm49AA : LoadAnnexure " & vbCrLf & Err.Description, MsgBoxStyle.Information)
         Resume L0
     End Sub
