@@ -909,6 +909,7 @@ Partial Public Class frmPANCorrectionForm
         ' The stream is closed before the file is opened, so the viewer gets the complete
         ' document.
         objFile.Close()
+        objPDFReader.Close()
         ' Explorer opens the file with its default handler; Shell returns without waiting for it.
         Shell("explorer """ & OutputPathCR & """", AppWinStyle.MaximizedFocus)
     End Sub
