@@ -541,6 +541,10 @@ Err_Handler:
 
         ' The previous report document is dropped before a fresh one is loaded, so no data from an
         ' earlier form carries over.
+        If Report.ReportToView IsNot Nothing Then
+            Report.ReportToView.Close()
+            Report.ReportToView.Dispose()
+        End If
         Report.ReportToView = Nothing
 
         Report.ReportToView = New CrystalDecisions.CrystalReports.Engine.ReportDocument
