@@ -98,6 +98,10 @@ L1:
         End If
         ' Each click starts from a new ReportDocument, so suppress flags and field text set for an
         ' earlier report are not carried into this one.
+        If Report.ReportToView IsNot Nothing Then
+            Report.ReportToView.Close()
+            Report.ReportToView.Dispose()
+        End If
         Report.ReportToView = Nothing
         Report.ReportToView = New ReportDocument()
         Report.ReportToView.Load(Application.StartupPath & "\Reports\Form49AAnnexure.rpt", OpenReportMethod.OpenReportByDefault)
