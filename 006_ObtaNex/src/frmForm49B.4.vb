@@ -546,6 +546,10 @@ L1:
         ' A fresh document is loaded from the .rpt on every preview. Populate49B only ever writes
         ' ticks and never clears them, so reusing the previous document would keep ticks from an
         ' earlier run.
+        If ReportToView IsNot Nothing Then
+            ReportToView.Close()
+            ReportToView.Dispose()
+        End If
         ReportToView = Nothing
         ReportToView = New ReportDocument
         ' The layout is read from the Reports folder under the program's startup folder. If the
