@@ -35,6 +35,10 @@ Partial Public Class frmPANCorrectionForm
                 AddUpdateMargin("PANCorrection", Val(txtLeft.Text), Val(txtTop.Text))
             End If
 
+            If ReportToView IsNot Nothing Then
+                ReportToView.Close()
+                ReportToView.Dispose()
+            End If
             ReportToView = Nothing
             ReportToView = New ReportDocument
             ReportToView.Load(Application.StartupPath & "\Reports\" & "PANCorrection.rpt")
