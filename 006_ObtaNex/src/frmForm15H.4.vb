@@ -24,7 +24,7 @@ Partial Public Class frmForm15H
         txtNameOfPremises.Text = frmAssesseeIndex.txtPremises.Text
         txt15HArea.Text = frmAssesseeIndex.txtArea.Text
         txt15HRoad.Text = frmAssesseeIndex.txtRoad.Text
-        txt15HPreviousYear.Text = frmAssesseeIndex.cboFY.Text
+        txt15HPreviousYear.Text = "31/03/" & lblFY.Text.Substring(5, 4)
         txt15HAssessementYear.Text = lblAY.Text
         txt15HMobile.Text = frmAssesseeIndex.txtMobile1.Text
         txtNameOfAssessee.Text = strAssesseeName
