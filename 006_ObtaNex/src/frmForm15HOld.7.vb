@@ -23,9 +23,9 @@ Partial Public Class frmForm15HOld
         txtNameOfPremises.Text = frmAssesseeIndex.txtPremises.Text
         txt15HArea.Text = frmAssesseeIndex.txtArea.Text
         txt15HRoad.Text = frmAssesseeIndex.txtRoad.Text
-        ' Both the previous year and the last assessment year are taken from the master's
-        ' financial-year combo.
-        txt15HPreviousYear.Text = frmAssesseeIndex.cboFY.Text
+        ' The previous year is 31 March of the year's end; the last assessment year below comes
+        ' from the master's financial-year combo.
+        txt15HPreviousYear.Text = "31/03/" & lblFY.Text.Substring(5, 4)
         ' The assessment year comes from this form's own label, not from the master.
         txt15HAssessementYear.Text = lblAY.Text
         txt15HMobile.Text = frmAssesseeIndex.txtMobile1.Text
