@@ -205,10 +205,9 @@ Partial Public Class frmForm16TRACES
 
             Dim DtAllow As New DataTable
 
-            ' Deleting before selecting leaves an empty table with the right columns for the rows
-            ' added below.
+            ' The delete runs on the first salary row only, so the rows added for later rows stay.
             strAdd = "Delete From TDS_TRACES_Form16_Deduction10_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & EscapeSqlText(Strings.Left(txtAY.Text, 4)) & "' And  FormType='16'  And DeducteePAN ='" & EscapeSqlText(strPAN) & "' And CertificateNo='" & EscapeSqlText(strCertNo) & "'"
-            RunSql(strAdd)
+            If lngTDSSalRecNo = 0 Then RunSql(strAdd)
 
             strSelect = "Select * From TDS_TRACES_Form16_Deduction10_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & EscapeSqlText(Strings.Left(txtAY.Text, 4)) & "' And  FormType='16'  And DeducteePAN ='" & EscapeSqlText(strPAN) & "' And CertificateNo='" & EscapeSqlText(strCertNo) & "'"
             DtAllow = GetTable(strSelect)
@@ -318,7 +317,7 @@ Partial Public Class frmForm16TRACES
             ' certificate number. They clear and reload other-income rows for this PAN and AY
             ' under every certificate.
             strAdd = "Delete From TDS_TRACES_Form16_Other_Income_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & EscapeSqlText(Strings.Left(txtAY.Text, 4)) & "' And  FormType='16'  And DeducteePAN ='" & EscapeSqlText(strPAN) & "'"
-            RunSql(strAdd)
+            If lngTDSSalRecNo = 0 Then RunSql(strAdd)
 
             strSelect = "Select * From TDS_TRACES_Form16_Other_Income_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & EscapeSqlText(Strings.Left(txtAY.Text, 4)) & "' And  FormType='16'  And DeducteePAN ='" & EscapeSqlText(strPAN) & "'"
             dtVIADed = GetTable(strSelect)
@@ -435,7 +434,7 @@ Partial Public Class frmForm16TRACES
             dblTotIncom80C = 0
 
             strAdd = "Delete From TDS_TRACES_Form16_Investment_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & EscapeSqlText(Strings.Left(txtAY.Text, 4)) & "' And  FormType='16'  And DeducteePAN ='" & EscapeSqlText(strPAN) & "' And CertificateNo='" & EscapeSqlText(strCertNo) & "'"
-            RunSql(strAdd)
+            If lngTDSSalRecNo = 0 Then RunSql(strAdd)
 
             strSelect = "Select * From TDS_TRACES_Form16_Investment_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & EscapeSqlText(Strings.Left(txtAY.Text, 4)) & "' And  FormType='16'  And DeducteePAN ='" & EscapeSqlText(strPAN) & "' And CertificateNo='" & EscapeSqlText(strCertNo) & "'"
             dtVIA = GetTable(strSelect)
@@ -558,17 +557,19 @@ Partial Public Class frmForm16TRACES
             ' Gross80CCE is the sum of the investment rows built above, so the Part B row is saved
             ' only after them.
             rwCntr("Gross80CCE") = Math.Round(dblTotIncom80C, 2)
-            ' The Part B row is added and saved once per receipt row, after its investment details
-            ' are known.
-            dtCntr.Rows.Add(rwCntr)
-            UpdateDataSet(strSelectPartB, dtCntr)
+            ' The Part B row is added and saved by the first receipt row, after its investment
+            ' details are known; a later receipt row finds it already in the table.
+            If rwCntr.RowState = DataRowState.Detached Then
+                dtCntr.Rows.Add(rwCntr)
+                UpdateDataSet(strSelectPartB, dtCntr)
+            End If
 
             '' *******************************For Aggregate VI-A Details****************
 
             Dim dtAggVIADed As DataTable
 
             strAdd = "Delete From TDS_TRACES_Form16_ChapVIA_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & EscapeSqlText(Strings.Left(txtAY.Text, 4)) & "' And  FormType='16'  And DeducteePAN ='" & EscapeSqlText(strPAN) & "' And CertificateNo='" & EscapeSqlText(strCertNo) & "'"
-            RunSql(strAdd)
+            If lngTDSSalRecNo = 0 Then RunSql(strAdd)
 
             strSelect = "Select * From TDS_TRACES_Form16_ChapVIA_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & EscapeSqlText(Strings.Left(txtAY.Text, 4)) & "' And  FormType='16'  And DeducteePAN ='" & EscapeSqlText(strPAN) & "' And CertificateNo='" & EscapeSqlText(strCertNo) & "'"
             dtAggVIADed = GetTable(strSelect)

@@ -1,6 +1,8 @@
 Partial Public Class frmForm26QC
     Inherits System.Windows.Forms.Form
 
+    Private blnSaveFailed As Boolean
+
     Private Sub LoadForm26QCDetails()
         ' On any error the message is shown and the grid keeps whatever rows were filled before
         ' the failure.
@@ -382,12 +384,15 @@ err_Renamed:
         On Error GoTo Err_Renamed
         ' The button stays disabled while saving, so a second click cannot start another save.
         btnSave.Enabled = False
-        ' The header record is saved before the payment rows.
+        ' The header record is saved before the payment rows. Both show their own error box and
+        ' set blnSaveFailed, so the success message appears only when neither failed.
+        blnSaveFailed = False
         SaveForm26QC()
         SaveForm26QCDetails()
         btnSave.Enabled = True
-        MsgBox("Data Saved Successfully")
+        If Not blnSaveFailed Then MsgBox("Data Saved Successfully")
 Err_Exit:
+        btnSave.Enabled = True
         Exit Sub
 Err_Renamed:
         MsgBox("Error at frmForm26QC: btnSave_Click " & vbCrLf _
@@ -405,6 +410,7 @@ Err_Renamed:
         Dim pageMargins As CrystalDecisions.Shared.PageMargins
         ' A new report document is created each time, so values from an earlier preview or print
         ' are not carried over.
+        If ReportToView IsNot Nothing Then ReportToView.Dispose()
         ReportToView = Nothing
         ReportToView = New CrystalDecisions.CrystalReports.Engine.ReportDocument
         ReportToView.Load(Application.StartupPath + "\Reports\Form26QC.rpt", CrystalDecisions.Shared.OpenReportMethod.OpenReportByDefault)

@@ -26,6 +26,7 @@ Public Class frmForm29B
         End If
         ' A fresh ReportDocument is built on each click, so fields filled by an earlier preview do
         ' not carry over.
+        If ReportToView IsNot Nothing Then ReportToView.Dispose()
         ReportToView = Nothing
         ReportToView = New ReportDocument
         strReportFilePath = Application.StartupPath & "\Reports\Form29B.rpt"
@@ -296,7 +297,7 @@ L1:
         ' when empty.
         If frmAssesseeIndex.txtFlat.Text <> "" Then txtAddress1.Text = txtAddress1.Text & frmAssesseeIndex.txtFlat.Text & ", "
         If frmAssesseeIndex.txtPremises.Text <> "" Then txtAddress1.Text = txtAddress1.Text & frmAssesseeIndex.txtPremises.Text & ", "
-        If frmAssesseeIndex.txtRoad.Text <> "" Then txtAddress1.Text = txtAddress1.Text & frmAssesseeIndex.txtRoad.Text
+        If frmAssesseeIndex.txtRoad.Text <> "" Then txtAddress1.Text = txtAddress1.Text & frmAssesseeIndex.txtRoad.Text & ", "
         If frmAssesseeIndex.txtArea.Text <> "" Then txtAddress1.Text = txtAddress1.Text & frmAssesseeIndex.txtArea.Text & ", "
         If frmAssesseeIndex.txtCity.Text <> "" Then txtAddress1.Text = txtAddress1.Text & frmAssesseeIndex.txtCity.Text & ", "
         If frmAssesseeIndex.txtDistrict.Text <> "" Then txtAddress1.Text = txtAddress1.Text & frmAssesseeIndex.txtDistrict.Text & ", "
@@ -451,6 +452,7 @@ L1:
             txtTaxPayable.Text = IIf(IsDBNull(row29B.Item("TaxPayeble")) = True, "", row29B.Item("TaxPayeble"))
             txtForName.Text = IIf(IsDBNull(row29B.Item("ForName")) = True, "", row29B.Item("ForName"))
             txtCA.Text = IIf(IsDBNull(row29B.Item("CA")) = True, "", row29B.Item("CA"))
+            cmbName.Text = IIf(IsDBNull(row29B.Item("cmbName")) = True, "", row29B.Item("cmbName"))
             mskDate.Text = IIf(IsDBNull(row29B.Item("FormDate")) = True, "", row29B.Item("FormDate"))
             txtAssesseeName.Text = IIf(IsDBNull(row29B.Item("AssesseeName")) = True, "", row29B.Item("AssesseeName"))
             txtAssesseeAddr1.Text = IIf(IsDBNull(row29B.Item("AssesseeAdd1")) = True, "", row29B.Item("AssesseeAdd1"))

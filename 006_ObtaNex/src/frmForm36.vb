@@ -421,6 +421,10 @@ ErrPart:
         If blnMarginCHange = True Then
             Report.AddUpdateMargin("Form36", Val(txtLeft.Text), Val(txtTop.Text))
         End If
+        If Report.ReportToView IsNot Nothing Then
+            Report.ReportToView.Close()
+            Report.ReportToView.Dispose()
+        End If
         Report.ReportToView = Nothing
         Report.ReportToView = New CrystalDecisions.CrystalReports.Engine.ReportDocument
         Report.ReportToView.Load(Application.StartupPath & "\Reports\Form36.rpt", CrystalDecisions.Shared.OpenReportMethod.OpenReportByDefault)
@@ -495,8 +499,8 @@ ErrPart:
         If Dtabase.Rows.Count = 0 Then
             Dtabase.Rows.Add(Dtrow)
         End If
-        UpdateDataSet(Query, Dtabase)
-        MsgBox("Data Saved Successfully")
+        ' UpdateDataSet reports its own error and returns False when nothing was written.
+        If UpdateDataSet(Query, Dtabase) Then MsgBox("Data Saved Successfully")
 ExitPart:
         Exit Sub
 ErrPart:

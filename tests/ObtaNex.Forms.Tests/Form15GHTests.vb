@@ -53,6 +53,23 @@ Public Class Form15GHTests
     End Sub
 
     <Fact>
+    Public Sub Form15G_NewDeclaration_SavesTheYearEndDateInTheVerification()
+        Dim no = TheAssessee()
+        Dim f = OpenByMenu("Form15GToolStripMenuItem_Click", "FrmForm15G")
+        Dim pan = "ABCPE" & (DateTime.Now.Ticks Mod 10000).ToString("0000") & "E"
+        Dim fy = Ui.Run(Function()
+                            Click(f, "btnNew_Click")
+                            SetText(f, "txtPAN", pan)
+                            Click(f, "btnSave_Click")
+                            Return Field(Of Control)(f, "lblFY").Text
+                        End Function)
+        For Each column In {"VerificationEndingYear", "VerificationPreviousYear"}
+            Assert.Equal("31/03/" & fy.Substring(5, 4), CStr(Sql("Select " & column & " from TDS_Form15GNew where AssesseeNo=" & no & " and PAN='" & pan & "'")))
+        Next
+        CloseForm("FrmForm15G")
+    End Sub
+
+    <Fact>
     Public Sub Form15HOld_OlderDeclarationPicked_ShowsItsOwnTicksAndPhone_SavesInItsRow()
         Dim no = TheAssessee()
         Dim f = OpenByMenu("Form15HOldToolStripMenuItem_Click", "frmForm15HOld")
@@ -187,5 +204,42 @@ Public Class Form15GHTests
         Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error"))
         CloseForm("frmPreview")
         CloseForm("FrmForm15GOld")
+    End Sub
+
+    <Fact>
+    Public Sub Form15H_DeductorWithoutFlat_SavesAddressWithoutLeadingComma()
+        Dim no = TheAssessee()
+        Dim f = OpenByMenu("Form15HToolStripMenuItem_Click_1", "frmForm15H")
+        Dim pan = "ABCPC" & (DateTime.Now.Ticks Mod 10000).ToString("0000") & "C"
+        Ui.Run(Sub()
+                   Click(f, "btnNew_Click")
+                   SetText(f, "txt15HPAN", pan)
+                   Field(Of CheckBox)(f, "chkCorporate").Checked = False
+                   Field(Of CheckBox)(f, "chkCorporate").Checked = True
+                   Click(f, "btnSave_Click")
+               End Sub)
+        Assert.StartsWith("Pune", CStr(Sql("Select Address2 from TDS_Form15HNew where AssesseeNo=" & no & " and PAN='" & pan & "'")))
+        CloseForm("frmForm15H")
+    End Sub
+
+    <Fact>
+    Public Sub Form15H_AssesseeOfOtherStatus_DeclarantIsTheResponsiblePerson()
+        TheAssessee()
+        Dim status = Ui.Run(Function() Field(Of ComboBox)(List(), "cboStatus"))
+        Dim before = Ui.Run(Function() (status.SelectedIndex, Field(Of Control)(List(), "txtPRNAme").Text))
+        Try
+            Ui.Run(Sub()
+                       status.SelectedIndex = 1
+                       SetText(List(), "txtPRNAme", "RESPONSIBLE PERSON")
+                   End Sub)
+            Dim f = OpenByMenu("Form15HToolStripMenuItem_Click_1", "frmForm15H")
+            Assert.Equal("RESPONSIBLE PERSON", Ui.Run(Function() Field(Of Control)(f, "txt15HName").Text))
+        Finally
+            Ui.Run(Sub()
+                       status.SelectedIndex = before.Item1
+                       SetText(List(), "txtPRNAme", before.Item2)
+                   End Sub)
+            CloseForm("frmForm15H")
+        End Try
     End Sub
 End Class

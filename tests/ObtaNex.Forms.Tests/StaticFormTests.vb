@@ -41,6 +41,23 @@ Public Class StaticFormTests
         CloseForm("frmForm27C")
     End Sub
 
+    ' Form 29B reopened shows the signing accountant saved before, so saving it again keeps him.
+    <Fact>
+    Public Sub Form29B_KeepsTheSignedAccountantWhenSavedAgain()
+        Dim no = TheAssessee()
+        Dim accountant = "CA " & DateTime.Now.Ticks
+        Dim f = OpenByMenu("Form29BToolStripMenuItem_Click", "frmForm29B")
+        Ui.Run(Sub()
+                   SetText(f, "cmbName", accountant)
+                   Press(f, "btnSave")
+               End Sub)
+        CloseForm("frmForm29B")
+        f = OpenByMenu("Form29BToolStripMenuItem_Click", "frmForm29B")
+        Ui.Run(Sub() Press(f, "btnSave"))
+        Assert.Equal(accountant, CStr(Sql("Select cmbName From TDS_Form29B Where AssesseeNo=" & no)))
+        CloseForm("frmForm29B")
+    End Sub
+
     <Fact>
     Public Sub Form36Old_OpensInsideTheMainWindowAndSaves()
         Dim no = TheAssessee()
@@ -54,6 +71,56 @@ Public Class StaticFormTests
         Assert.Equal(no, CStr(Sql("Select AssesseeNo From TDS_Form36 Where AppealNo='" & appeal & "'")))
         Assert.True(Ui.Run(Function() f.MdiParent Is DefaultForm("MDIParent1")))
         CloseForm("frmForm36")
+    End Sub
+
+    ' The accountant's name typed in the Form 10CCC name list is the one saved.
+    <Fact>
+    Public Sub Form10CCC_NameInTheListIsSaved()
+        Dim no = TheAssessee()
+        Dim ca = "CA " & DateTime.Now.Ticks
+        Dim f = OpenByMenu("Form10CCCToolStripMenuItem_Click", "frmForm10CCC")
+        Ui.Run(Sub()
+                   SetText(f, "cboCAName", ca)
+                   Press(f, "btnSave")
+               End Sub)
+        Assert.Equal({"Data Saved Successfully"}, Ui.Messages)
+        Assert.Equal(ca, CStr(Sql("Select CAName From TDS_Form10CCC Where AssesseeNo=" & no)))
+        CloseForm("frmForm10CCC")
+    End Sub
+
+    ' Form 36 with the first state of its list picked saves that state's name as listed.
+    <Fact>
+    Public Sub Form36Old_FirstState_IsSavedAsItsName()
+        TheAssessee()
+        Dim appeal = "ITA " & DateTime.Now.Ticks
+        Dim f = OpenByMenu("Form36ToolStripMenuItem_Click", "frmForm36")
+        Ui.Run(Sub()
+                   SetText(f, "txtAppealNo", appeal)
+                   Field(Of ComboBox)(f, "cboState").SelectedIndex = 0
+                   Press(f, "btnSave")
+               End Sub)
+        Assert.Equal("ANDAMAN AND NICOBAR ISLANDS", CStr(Sql("Select State From TDS_Form36 Where AppealNo='" & appeal & "'")))
+        CloseForm("frmForm36")
+    End Sub
+
+    ' Form 35 saved for two assessment years is previewed with the row of the year shown only.
+    <Fact>
+    Public Sub Form35_Preview_HasOnlyTheShownYearsRow()
+        TheAssessee()
+        Dim f = OpenByMenu("Form35ToolStripMenuItem_Click", "frmForm35")
+        Ui.Run(Sub()
+                   Dim ay = Field(Of ComboBox)(f, "cboAssessmentYear")
+                   ay.SelectedIndex = 0
+                   Press(f, "btnSave")
+                   ay.SelectedIndex = 1
+                   Press(f, "btnSave")
+                   Press(f, "btnPreview")
+               End Sub)
+        Dim rpt = GetType(ObtaNex.MDIParent1).Assembly.GetType("ObtaNex.Report").GetField("ReportToView").GetValue(Nothing)
+        Dim rows = CType(Field(Of Object)(rpt, "_tables"), List(Of DataTable)).Single().Rows.Cast(Of DataRow)()
+        Assert.Equal({"2015-2016"}, rows.Select(Function(r) CStr(r("AY"))).ToArray())
+        CloseForm("frmPreview")
+        CloseForm("frmForm35")
     End Sub
 End Class
 
