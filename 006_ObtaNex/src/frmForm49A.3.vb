@@ -608,50 +608,14 @@ L1:
 
         End If
 
-        ' Each income flag is written from its box. A ticked box stores True and an unticked box
-        ' stores False, on a new row and on an existing one.
-        If chkSalary.Checked Then
-
-            objNewRow.Item("SalEmp") = True
-
-        Else
-            objNewRow.Item("SalEmp") = False
-        End If
-        If chkBusiness.Checked Then
-
-            objNewRow.Item("BusiIncome") = True
-
-        Else
-            objNewRow.Item("BusiIncome") = False
-        End If
-        If chkHouse.Checked Then
-
-            objNewRow.Item("HouseIncome") = "True"
-
-        Else
-            objNewRow.Item("HouseIncome") = False
-        End If
-        If chkCapitalGain.Checked Then
-
-            objNewRow.Item("CapitailIncome") = True
-
-        Else
-            objNewRow.Item("CapitailIncome") = False
-        End If
-        If chkOtherSource.Checked Then
-
-            objNewRow.Item("OtherSourceIncome") = True
-
-        Else
-            objNewRow.Item("OtherSourceIncome") = False
-        End If
-        If chkNoIncone.Checked Then
-
-            objNewRow.Item("Noincome") = True
-
-        Else
-            objNewRow.Item("Noincome") = False
-        End If
+        ' Each income flag is written from its box: True when ticked and False when not, on a new
+        ' row and on an existing one.
+        objNewRow.Item("SalEmp") = chkSalary.Checked
+        objNewRow.Item("BusiIncome") = chkBusiness.Checked
+        objNewRow.Item("HouseIncome") = chkHouse.Checked
+        objNewRow.Item("CapitailIncome") = chkCapitalGain.Checked
+        objNewRow.Item("OtherSourceIncome") = chkOtherSource.Checked
+        objNewRow.Item("Noincome") = chkNoIncone.Checked
         ' DOB is saved as the masked text and not as a date value.
         objNewRow.Item("DOB") = mskDOB.Text
         objNewRow.Item("RegNumber") = txtRegNo.Text
