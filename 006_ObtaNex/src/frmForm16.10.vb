@@ -267,6 +267,7 @@ Partial Public Class frmForm16
             strQuery = "Delete From TDS_TRACES_Form16_Deduction10_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAYSql & "'  And FormType ='16-Corporate' And CertificateNo='" & strCertNoSql & "'"
             RunSql(strQuery)
             strQuery = "Select * From TDS_TRACES_Form16_Deduction10_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAYSql & "'  And FormType ='16-Corporate' And CertificateNo='" & strCertNoSql & "'"
+            Dim strDeduction10SQL As String = strQuery
             tblOtherSourceIncome_16 = GetTable(strQuery)
 
             ' For placeholder PANs, one summary row carries the whole Allow10 amount.
@@ -343,7 +344,7 @@ Partial Public Class frmForm16
                     rs16Mysql.Close()
                 End If
             End If
-            UpdateDataSet("Select * From TDS_TRACES_Form16_Deduction10_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAYSql & "'  And FormType ='16-Corporate' And CertificateNo='" & strCertNoSql & "'", tblOtherSourceIncome_16)
+            UpdateDataSet(strDeduction10SQL, tblOtherSourceIncome_16)
 
 
             'END Of Deduction as per 10
@@ -351,6 +352,7 @@ Partial Public Class frmForm16
             strQuery = "Delete From TDS_TRACES_Form16_Other_Income_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAYSql & "'  And FormType ='16-Corporate' And CertificateNo='" & strCertNoSql & "'"
             RunSql(strQuery)
             strQuery = "Select * From TDS_TRACES_Form16_Other_Income_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAYSql & "'  And FormType ='16-Corporate' And CertificateNo='" & strCertNoSql & "'"
+            Dim strOtherIncomeSQL As String = strQuery
             tblOtherSourceIncome_16B = New DataTable
             tblOtherSourceIncome_16B = GetTable(strQuery)
 
@@ -441,7 +443,7 @@ Partial Public Class frmForm16
                 End If
             End If
 
-            UpdateDataSet("Select * From TDS_TRACES_Form16_Other_Income_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAYSql & "'  And FormType ='16-Corporate' And CertificateNo='" & strCertNoSql & "'", tblOtherSourceIncome_16B)
+            UpdateDataSet(strOtherIncomeSQL, tblOtherSourceIncome_16B)
 
             strTableName_InvestmentF16 = "TDS_AnnualInvestment80CCE"
 
@@ -577,6 +579,7 @@ Partial Public Class frmForm16
             RunSql(strQuery)
 
             strQuery = "Select * From TDS_TRACES_Form16_ChapVIA_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAYSql & "'  And FormType ='16-Corporate' And CertificateNo='" & strCertNoSql & "'"
+            Dim strChapVIASQL As String = strQuery
             tbl16B_ChapVIA_Deduc = New DataTable
             tbl16B_ChapVIA_Deduc = GetTable(strQuery)
 
@@ -704,7 +707,7 @@ Partial Public Class frmForm16
             End If
 
             ' The Chapter VI-A rows, including any 80CCG row, are saved once per computation row.
-            UpdateDataSet("Select * From TDS_TRACES_Form16_ChapVIA_Details Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAYSql & "'  And FormType ='16-Corporate' And CertificateNo='" & strCertNoSql & "'", tbl16B_ChapVIA_Deduc)
+            UpdateDataSet(strChapVIASQL, tbl16B_ChapVIA_Deduc)
             i = i + 1
         Loop
 

@@ -157,6 +157,7 @@ L1:
         RunSql(sqlstring)
         Dim rsCertificateInfo As New DataTable
         sqlstring = "Select * From TDS_TRACES_Certificate_Info_16 Where AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & Strings.Left(txtAY.Text, 4) & "' And FormType='" & strFormType & "'"
+        Dim strInfoSQL As String = sqlstring
         rsCertificateInfo = GetTable(sqlstring)
         Dim newRowCertificate As DataRow
 
@@ -291,8 +292,7 @@ L1:
 
 
         Next
-        sqlstring = "Select * From TDS_TRACES_Certificate_Info_16 Where AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & Strings.Left(txtAY.Text, 4) & "' And FormType='" & strFormType & "'"
-        UpdateDataSet(sqlstring, rsCertificateInfo)
+        UpdateDataSet(strInfoSQL, rsCertificateInfo)
 
 L0:
         Exit Sub
