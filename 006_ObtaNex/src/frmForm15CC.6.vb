@@ -245,11 +245,9 @@ err:
             ElseIf sprChallan_Sheet1.Cells(row, 2).Text = "" AndAlso sprChallan_Sheet1.Cells(row, 1).Text = "Yes" Then
                 ' PAN/TAN is required only when column 1 reads exactly "Yes". The comparison is
                 ' case-sensitive.
-                If sprChallan_Sheet1.Cells(row, 1).Text = "Yes" Then
-                    strErr = "Enter PAN/TAN of remitter" & " in Remittance Details table at row no: " & CStr(row + 1) & " " & " "
-                    WriteErrorFile(intErrRow, strErr)
-                    intErrRow = intErrRow + 1
-                End If
+                strErr = "Enter PAN/TAN of remitter" & " in Remittance Details table at row no: " & CStr(row + 1) & " " & " "
+                WriteErrorFile(intErrRow, strErr)
+                intErrRow = intErrRow + 1
 
             ElseIf sprChallan_Sheet1.Cells(row, 3).Text = "" Then
                 strErr = "Enter name of remittee in Remittance Details table" & " at row no: " & CStr(row + 1) & " " & ""
