@@ -13,8 +13,6 @@ Partial Public Class frmAnnualSalaryComputation
 
 
         If MsgBox("Do you want to Delete All Transaction?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-            Dim i As Integer
-
                 Dim CMD As New SqlClient.SqlCommand
                 Dim sSql As String = ""
                 ' Each financial year has its own table, named from the year label, so the label

@@ -38,7 +38,6 @@ Partial Public Class frmAnnualSalaryComputationFY1819
     End Sub
 
     Private Sub DeleteAllTransactionToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DeleteAllTransactionToolStripMenuItem.Click
-        Dim i As Integer
         If MsgBox("Do you want to Delete All Transaction?", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
                 Dim cmdSql As New SqlCommand
                 Dim strSql As String = ""
