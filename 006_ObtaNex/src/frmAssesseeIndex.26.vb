@@ -504,22 +504,22 @@ Partial Public Class frmAssesseeIndex
         ' The 24G tables are not split by year in their names. The year is a column, passed from
         ' cboFY inside Check24GDataExist.
         strTableName = "TDS_Form24GDetails"
+        lbl24GApr.Text = ""
+        lbl24GMay.Text = ""
+        lbl24GJun.Text = ""
+        lbl24GJul.Text = ""
+        lbl24GAug.Text = ""
+        lbl24GSep.Text = ""
+        lbl24GOct.Text = ""
+        lbl24GNov.Text = ""
+        lbl24GDec.Text = ""
+        lbl24GJan.Text = ""
+        lbl24GFeb.Text = ""
+        lbl24GMar.Text = ""
         If CheckTableExist(strTableName) Then
             ' The empty month asks whether the assessee has any 24G row for the year. The twelve
             ' month queries below run only when it does.
             If Check24GDataExist(strTableName, "") Then
-                lbl24GApr.Text = ""
-                lbl24GMay.Text = ""
-                lbl24GJun.Text = ""
-                lbl24GJul.Text = ""
-                lbl24GAug.Text = ""
-                lbl24GSep.Text = ""
-                lbl24GOct.Text = ""
-                lbl24GNov.Text = ""
-                lbl24GDec.Text = ""
-                lbl24GJan.Text = ""
-                lbl24GFeb.Text = ""
-                lbl24GMar.Text = ""
                 If Check24GDataExist(strTableName, "Apr") = True Then
                     lbl24GApr.Text = "ü"
                 End If
@@ -556,52 +556,26 @@ Partial Public Class frmAssesseeIndex
                 If Check24GDataExist(strTableName, "Mar") = True Then
                     lbl24GMar.Text = "ü"
                 End If
-            Else
-                lbl24GApr.Text = ""
-                lbl24GMay.Text = ""
-                lbl24GJun.Text = ""
-                lbl24GJul.Text = ""
-                lbl24GAug.Text = ""
-                lbl24GSep.Text = ""
-                lbl24GOct.Text = ""
-                lbl24GNov.Text = ""
-                lbl24GDec.Text = ""
-                lbl24GJan.Text = ""
-                lbl24GFeb.Text = ""
-                lbl24GMar.Text = ""
             End If
-        Else
-            lbl24GApr.Text = ""
-            lbl24GMay.Text = ""
-            lbl24GJun.Text = ""
-            lbl24GJul.Text = ""
-            lbl24GAug.Text = ""
-            lbl24GSep.Text = ""
-            lbl24GOct.Text = ""
-            lbl24GNov.Text = ""
-            lbl24GDec.Text = ""
-            lbl24GJan.Text = ""
-            lbl24GFeb.Text = ""
-            lbl24GMar.Text = ""
         End If
 
         ' Revised 24G statements have their own table, checked the same way as the original
         ' details above.
         strTableName = "TDS_Form24GRevised"
+        lbl24GRApr.Text = ""
+        lbl24GRMay.Text = ""
+        lbl24GRJun.Text = ""
+        lbl24GRJul.Text = ""
+        lbl24GRAug.Text = ""
+        lbl24GRSep.Text = ""
+        lbl24GROct.Text = ""
+        lbl24GRNov.Text = ""
+        lbl24GRDec.Text = ""
+        lbl24GRJan.Text = ""
+        lbl24GRFeb.Text = ""
+        lbl24GRMar.Text = ""
         If CheckTableExist(strTableName) Then
             If Check24GDataExist(strTableName, "") Then
-                lbl24GRApr.Text = ""
-                lbl24GRMay.Text = ""
-                lbl24GRJun.Text = ""
-                lbl24GRJul.Text = ""
-                lbl24GRAug.Text = ""
-                lbl24GRSep.Text = ""
-                lbl24GROct.Text = ""
-                lbl24GRNov.Text = ""
-                lbl24GRDec.Text = ""
-                lbl24GRJan.Text = ""
-                lbl24GRFeb.Text = ""
-                lbl24GRMar.Text = ""
                 If Check24GDataExist(strTableName, "Apr") = True Then
                     lbl24GRApr.Text = "ü"
                 End If
@@ -638,33 +612,7 @@ Partial Public Class frmAssesseeIndex
                 If Check24GDataExist(strTableName, "Mar") = True Then
                     lbl24GRMar.Text = "ü"
                 End If
-            Else
-                lbl24GRApr.Text = ""
-                lbl24GRMay.Text = ""
-                lbl24GRJun.Text = ""
-                lbl24GRJul.Text = ""
-                lbl24GRAug.Text = ""
-                lbl24GRSep.Text = ""
-                lbl24GROct.Text = ""
-                lbl24GRNov.Text = ""
-                lbl24GRDec.Text = ""
-                lbl24GRJan.Text = ""
-                lbl24GRFeb.Text = ""
-                lbl24GRMar.Text = ""
             End If
-        Else
-            lbl24GRApr.Text = ""
-            lbl24GRMay.Text = ""
-            lbl24GRJun.Text = ""
-            lbl24GRJul.Text = ""
-            lbl24GRAug.Text = ""
-            lbl24GRSep.Text = ""
-            lbl24GROct.Text = ""
-            lbl24GRNov.Text = ""
-            lbl24GRDec.Text = ""
-            lbl24GRJan.Text = ""
-            lbl24GRFeb.Text = ""
-            lbl24GRMar.Text = ""
         End If
 
 PROC_EXIT:
