@@ -42,6 +42,10 @@ Public Class frmUpdateProfile
         On Error Resume Next
         Dim cntr As Integer
 
+        chkInterestedInGSTDesktopApp.Checked = False
+        chkInterestedInGSTWebApp.Checked = False
+        chkInterestedInCloudDB.Checked = False
+        chkInstalledTaxProGST.Checked = False
         If strResponse = "Record Found" Then
             btnUpdateProfile.Visible = True
             ' cntr is never assigned, so it is 0 and every field reads the first TPCRNInfo
@@ -68,11 +72,7 @@ Public Class frmUpdateProfile
             txtEmail.Text = xmlResponse.GetElementsByTagName("TPCRNInfo").Item(cntr).Item("EmailID").InnerText
 
             txtNoOfTaxPayer.Text = xmlResponse.GetElementsByTagName("TPCRNInfo").Item(cntr).Item("NoOfTaxPayer").InnerText
-            ' Only the exact text "1" ticks a box; every box is unticked first.
-            chkInterestedInGSTDesktopApp.Checked = False
-            chkInterestedInGSTWebApp.Checked = False
-            chkInterestedInCloudDB.Checked = False
-            chkInstalledTaxProGST.Checked = False
+            ' Only the exact text "1" ticks a box; every box was unticked above.
             If xmlResponse.GetElementsByTagName("TPCRNInfo").Item(cntr).Item("InterestedGSTDesktop").InnerText = "1" Then
                 chkInterestedInGSTDesktopApp.Checked = True
             End If
@@ -107,11 +107,6 @@ Public Class frmUpdateProfile
             txtPIN.Text = ""
             cboProfession.Text = ""
             txtEmail.Text = ""
-
-            chkInterestedInGSTDesktopApp.Checked = False
-            chkInterestedInGSTWebApp.Checked = False
-            chkInterestedInCloudDB.Checked = False
-            chkInstalledTaxProGST.Checked = False
         End If
 L0:
         Exit Sub
