@@ -58,12 +58,13 @@ Public Class ConsolidatedTests
         Dim uin = Ui.Run(Function()
                              Dim fy = Field(Of Control)(f, "lblFY").Text
                              Dim tan = Field(Of Control)(DefaultForm("frmAssesseeIndex"), "txtTAN").Text
+                             Dim typed = "G000000007" & fy.Substring(0, 4) & fy.Substring(7, 2) & tan
                              Click(f, "btnNew_Click")
                              SetText(f, "txtPAN", pan)
-                             SetText(f, "txtUINo", "G000000007" & fy.Substring(0, 4) & fy.Substring(7, 2) & tan)
+                             SetText(f, "txtUINo", typed)
                              SetText(f, "txtDateOfDeclarationReceived", "15/05/" & fy.Substring(0, 4))
                              Click(f, "btnSave_Click")
-                             Return "G000000007" & fy.Substring(0, 4) & fy.Substring(7, 2) & tan
+                             Return typed
                          End Function)
         CloseForm("FrmForm15G")
         f = OpenByMenu("ToolStripMenuItem8_Click", "frmForm15GSupplement")

@@ -8,13 +8,9 @@ Public Class Form16TracesAnnexureTests
         Dim no = NewAssessee()
         Dim fy = Ui.Run(Function() Field(Of ComboBox)(List(), "cboFY").Text)
         Dim ay = CStr(CInt(fy.Substring(0, 4)) + 1)
-        Dim text = Path.Combine(Path.GetTempPath(), "h6tracesbin-" & no & ".txt")
-        File.WriteAllLines(text, {
-            String.Join("^", {"FH", "", "", "ACME EMPLOYER", "1 MAIN ROAD", "", "", "", "", "MAHARASHTRA", "411001", "", "", "AAACA1234A", "PNEA12345A", ay, "", "QRCPT0001",
-                              "CIT (TDS)", "", "", "", "", "", "PUNE", "411001", "", "", "15/06/" & ay}),
-            String.Join("^", {"FT", "1.0", "R SIGNER", "S SIGNER", "DIRECTOR", "PUNE"}),
+        Dim text = TracesFile(no, fy, "TRACESBIN1",
             String.Join("^", {"SP", "AAAPE1234E", "EMPLOYEE ONE", "2 SIDE ROAD", "", "", "", "", "90000", "", "", "F", "4500", "4500", "", "QRCPT0004",
-                              "", "4500", "24G0001", "00012", ay & "-01-07", "F", "4500", "0510001", "00017", ay & "-01-07", "F", "", "", "", "TRACESBIN1", "6"})})
+                              "", "4500", "24G0001", "00012", ay & "-01-07", "F", "4500", "0510001", "00017", ay & "-01-07", "F", "", "", "", "TRACESBIN1", "6"}))
         Ui.Run(Sub() Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form16TRACESToolStripMenuItem").PerformClick())
         Dim f = OpenForm("frmForm16TRACES")
         Dim before = Ui.DialogHandler
@@ -36,17 +32,7 @@ Public Class Form16TracesAnnexureTests
         Dim no = NewAssessee()
         Dim fy = SaveSalaryYear(59800)
         ' A second salary row of the same employee, saved in the annual salary computation (F12).
-        Dim annual = OpenForm("frmAnnualSalaryComputationFY1819")
-        Ui.Run(Sub()
-                   Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(annual, "sprEntry_Sheet1")
-                   sheet.Cells(0, 1).Value = "EMPLOYEE ONE"
-                   sheet.Cells(1, 1).Value = "Others"
-                   sheet.Cells(2, 1).Value = "AAAPE1234E"
-                   sheet.Cells(4, 1).Value = "01/04/" & fy.Substring(0, 4)
-                   sheet.Cells(5, 1).Value = "31/03/" & fy.Substring(5, 4)
-                   sheet.Cells(6, 1).Value = 300000
-                   Click(annual, "btnF5_Click")
-               End Sub)
+        SaveAnnualRow(fy, 300000)
         Dim text = TracesFile(no, fy, "TRACESTWO1")
         Ui.Run(Sub() Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form16TRACESFY1819ToolStripMenuItem").PerformClick())
         Dim f = OpenForm("frmForm16TRACESFY1819")

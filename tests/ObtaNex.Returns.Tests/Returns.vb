@@ -132,16 +132,16 @@ Public Module Returns
 
     ' The TRACES text file as unzipped from the download: header (deductor, AY), trailer
     ' (signatory), one certificate line per payment (employee, amounts, receipt, challan,
-    ' certificate number, quarter). Returns its path.
-    Public Function TracesFile(no As String, fy As String, certificate As String) As String
+    ' certificate number, quarter), or the payment line given. Returns its path.
+    Public Function TracesFile(no As String, fy As String, certificate As String, Optional payment As String = Nothing) As String
         Dim ay = CStr(CInt(fy.Substring(0, 4)) + 1)
         Dim text = Path.Combine(Path.GetTempPath(), "h6traces-" & certificate & "-" & no & ".txt")
         File.WriteAllLines(text, {
             String.Join("^", {"FH", "", "", "ACME EMPLOYER", "1 MAIN ROAD", "", "", "", "", "MAHARASHTRA", "411001", "", "", "AAACA1234A", "PNEA12345A", ay, "", "QRCPT0001",
                               "CIT (TDS)", "", "", "", "", "", "PUNE", "411001", "", "", "15/06/" & ay}),
             String.Join("^", {"FT", "1.0", "R SIGNER", "S SIGNER", "DIRECTOR", "PUNE"}),
-            String.Join("^", {"SP", "AAAPE1234E", "EMPLOYEE ONE", "2 SIDE ROAD", "", "", "", "", "900000", "", "", "F", "59800", "59800", "", "QRCPT0004", "", "", "", "", "", "",
-                              "59800", "0510001", "00017", ay & "-01-07", "F", "", "", "", certificate, "6"})})
+            If(payment, String.Join("^", {"SP", "AAAPE1234E", "EMPLOYEE ONE", "2 SIDE ROAD", "", "", "", "", "900000", "", "", "F", "59800", "59800", "", "QRCPT0004", "", "", "", "", "", "",
+                              "59800", "0510001", "00017", ay & "-01-07", "F", "", "", "", certificate, "6"}))})
         Return text
     End Function
 
@@ -161,6 +161,13 @@ Public Module Returns
                                  sheet.Cells(2, 3).Value = tax
                              End Sub)
         Ui.Run(Sub() Click(q4, "btnF12_Click"))
+        SaveAnnualRow(fy, 900000)
+        Return fy
+    End Function
+
+    ' A salary row of EMPLOYEE ONE for the year, typed into the open annual salary computation and
+    ' saved with F5.
+    Public Sub SaveAnnualRow(fy As String, salary As Integer)
         Dim annual = OpenForm("frmAnnualSalaryComputationFY1819")
         Ui.Run(Sub()
                    Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(annual, "sprEntry_Sheet1")
@@ -169,9 +176,8 @@ Public Module Returns
                    sheet.Cells(2, 1).Value = "AAAPE1234E"
                    sheet.Cells(4, 1).Value = "01/04/" & fy.Substring(0, 4)
                    sheet.Cells(5, 1).Value = "31/03/" & fy.Substring(5, 4)
-                   sheet.Cells(6, 1).Value = 900000
+                   sheet.Cells(6, 1).Value = salary
                    Click(annual, "btnF5_Click")
                End Sub)
-        Return fy
-    End Function
+    End Sub
 End Module
