@@ -180,20 +180,7 @@ Partial Public Class frmTDSCPCQuickLinks
     ''' nothing here submits the form.
     ''' </summary>
     Public Sub DeductorDashboardByChrome()
-        Dim strURL As String
-        Dim objDriver As DriverForAutomation
-
-        strURL = "https://www.tdscpc.gov.in/app/ded/dashboard.xhtml"
-
-        objDriver = New DriverForAutomation(strWebbrowser)
-        Try
-            objDriver.Navigate(strURL)
-            objDriver.PerformsendKeysById("userId", txtUserID.Text)
-            objDriver.PerformsendKeysById("psw", txtPassword.Text)
-            objDriver.PerformsendKeysById("tanpan", frmAssesseeIndex.txtTAN.Text)
-        Finally
-            objDriver.DisposeForDriver(strWebbrowser)
-        End Try
+        DeclarationByChrome("https://www.tdscpc.gov.in/app/ded/dashboard.xhtml")
     End Sub
     Private Sub lblDeductorDashboard_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
         ' Any error, including one from browser automation, ends the handler without a message
@@ -227,20 +214,7 @@ ErrHandler:
 
 
     Public Sub DeductorInboxbyChrome()
-        Dim strURL As String
-        Dim objDriver As DriverForAutomation
-
-        strURL = "https://www.tdscpc.gov.in/app/ded/dedinbox.xhtml"
-
-        objDriver = New DriverForAutomation(strWebbrowser)
-        Try
-            objDriver.Navigate(strURL)
-            objDriver.PerformsendKeysById("userId", txtUserID.Text)
-            objDriver.PerformsendKeysById("psw", txtPassword.Text)
-            objDriver.PerformsendKeysById("tanpan", frmAssesseeIndex.txtTAN.Text)
-        Finally
-            objDriver.DisposeForDriver(strWebbrowser)
-        End Try
+        DeclarationByChrome("https://www.tdscpc.gov.in/app/ded/dedinbox.xhtml")
     End Sub
     Private Sub lblDeductorInbox_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
         On Error GoTo ErrHandler
@@ -299,7 +273,8 @@ ErrHandler:
     End Sub
 
     ''' <summary>
-    ''' Same fill as the dashboard and inbox links, but the page is chosen by the caller.
+    ''' Types user ID, password and TAN into the page given, for the dashboard, inbox and
+    ''' declaration links alike; nothing here submits the form.
     ''' </summary>
     Public Sub DeclarationByChrome(ByVal strUrl As String)
         Dim objDriver As DriverForAutomation
