@@ -125,31 +125,22 @@ L1:     MsgBox("Error at frmTDSMailManager - chkPrefixFileNo_CheckedChanged :" &
 
             End If
 
-            If chkPrefixFileNo.Checked = True Then
-                If strFileNo <> "" Then
-                    ' With the prefix option on, a name that already starts with the file number
-                    ' and exists on disk is opened as it is. Decrypting again would nest the
-                    ' prefix, for example "F1_T1_F1_T1_x.pdf".
-                    If Strings.Left(strAttachmentName, Len(strFileNo)) = strFileNo Then
-                        If File.Exists(strSharedFolderPath & "\TDSMailManager\" & strAttachmentName) = True Then
-                            Shell("explorer " & Chr(34) & strSharedFolderPath & "\TDSMailManager\" & strAttachmentName & Chr(34), AppWinStyle.MaximizedFocus)
-                            Exit Sub
-                        End If
+            If chkPrefixFileNo.Checked = True AndAlso strFileNo <> "" Then
+                ' With the prefix option on, a name that already starts with the file number
+                ' and exists on disk is opened as it is. Decrypting again would nest the
+                ' prefix, for example "F1_T1_F1_T1_x.pdf".
+                If Strings.Left(strAttachmentName, Len(strFileNo)) = strFileNo Then
+                    If File.Exists(strSharedFolderPath & "\TDSMailManager\" & strAttachmentName) = True Then
+                        Shell("explorer " & Chr(34) & strSharedFolderPath & "\TDSMailManager\" & strAttachmentName & Chr(34), AppWinStyle.MaximizedFocus)
+                        Exit Sub
                     End If
-                ElseIf Strings.Left(strAttachmentName, Len(strClientPAN)) = strClientPAN And strClientPAN <> "" Then
-                    Shell("explorer " & Chr(34) & strSharedFolderPath & "\TDSMailManager\" & strAttachmentName & Chr(34), AppWinStyle.MaximizedFocus)
-                    Exit Sub
                 End If
-
-            Else
-                ' Left with a length of 0 returns "", which would match any attachment name, so
-                ' the non-empty check is what stops an empty column 3 from being treated as
-                ' already prefixed.
-                If Strings.Left(strAttachmentName, Len(strClientPAN)) = strClientPAN And strClientPAN <> "" Then
-                    Shell("explorer " & Chr(34) & strSharedFolderPath & "\TDSMailManager\" & strAttachmentName & Chr(34), AppWinStyle.MaximizedFocus)
-                    Exit Sub
-                End If
-
+            ' Left with a length of 0 returns "", which would match any attachment name, so
+            ' the non-empty check is what stops an empty column 3 from being treated as
+            ' already prefixed.
+            ElseIf Strings.Left(strAttachmentName, Len(strClientPAN)) = strClientPAN And strClientPAN <> "" Then
+                Shell("explorer " & Chr(34) & strSharedFolderPath & "\TDSMailManager\" & strAttachmentName & Chr(34), AppWinStyle.MaximizedFocus)
+                Exit Sub
             End If
 
             If strAttachmentName <> "" Then
@@ -368,25 +359,16 @@ L1:      MsgBox("Error at frmTDSMailManager : btnRefreshRegister_Click :" & vbNe
 
         End If
 
-        If chkPrefixFileNo.Checked = True Then
-            If strFileNo <> "" Then
-                If Strings.Left(strAttachmentName, Len(strFileNo)) = strFileNo Then
-                    If File.Exists(strSharedFolderPath & "\TDSMailManager\" & strAttachmentName) = True Then
-                        Shell("explorer " & Chr(34) & strSharedFolderPath & "\TDSMailManager\" & strAttachmentName & Chr(34), AppWinStyle.MaximizedFocus)
-                        Exit Sub
-                    End If
+        If chkPrefixFileNo.Checked = True AndAlso strFileNo <> "" Then
+            If Strings.Left(strAttachmentName, Len(strFileNo)) = strFileNo Then
+                If File.Exists(strSharedFolderPath & "\TDSMailManager\" & strAttachmentName) = True Then
+                    Shell("explorer " & Chr(34) & strSharedFolderPath & "\TDSMailManager\" & strAttachmentName & Chr(34), AppWinStyle.MaximizedFocus)
+                    Exit Sub
                 End If
-            ElseIf Strings.Left(strAttachmentName, Len(strClientPAN)) = strClientPAN And strClientPAN <> "" Then
-                Shell("explorer " & Chr(34) & strSharedFolderPath & "\TDSMailManager\" & strAttachmentName & Chr(34), AppWinStyle.MaximizedFocus)
-                Exit Sub
             End If
-
-        Else
-            If Strings.Left(strAttachmentName, Len(strClientPAN)) = strClientPAN And strClientPAN <> "" Then
-                Shell("explorer " & Chr(34) & strSharedFolderPath & "\TDSMailManager\" & strAttachmentName & Chr(34), AppWinStyle.MaximizedFocus)
-                Exit Sub
-            End If
-
+        ElseIf Strings.Left(strAttachmentName, Len(strClientPAN)) = strClientPAN And strClientPAN <> "" Then
+            Shell("explorer " & Chr(34) & strSharedFolderPath & "\TDSMailManager\" & strAttachmentName & Chr(34), AppWinStyle.MaximizedFocus)
+            Exit Sub
         End If
 
         If strAttachmentName <> "" Then
