@@ -322,37 +322,27 @@ L1:
     Private Sub lblChromeDriver_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
         Dim client As System.Net.WebClient
         Me.Cursor = Cursors.WaitCursor
-        If File.Exists(Application.StartupPath & "\chromedriver.exe") Then
+        ' An existing driver is kept aside as chromedriverOld.exe and put back if the download fails.
+        Dim blnHadDriver As Boolean = File.Exists(Application.StartupPath & "\chromedriver.exe")
+        If blnHadDriver Then
             If File.Exists(Application.StartupPath & "\chromedriverOld.exe") Then
                 File.Delete(Application.StartupPath & "\chromedriverOld.exe")
             End If
 
             My.Computer.FileSystem.RenameFile(Application.StartupPath & "\chromedriver.exe", "chromedriverOld.exe")
-            client = New System.Net.WebClient
-            Try
-                client.DownloadFile("http://downloads.example/Temp/chromedriver.exe", Application.StartupPath & "\chromedriver.exe")
-            Catch ex As Exception
-                If File.Exists(Application.StartupPath & "\chromedriver.exe") Then File.Delete(Application.StartupPath & "\chromedriver.exe")
-                My.Computer.FileSystem.RenameFile(Application.StartupPath & "\chromedriverOld.exe", "chromedriver.exe")
-                Me.Cursor = Cursors.Default
-                ShowMessage("Chrome Driver Update Failed." & vbCrLf & ex.Message)
-                Exit Sub
-            Finally
-                client.Dispose()
-            End Try
-        Else
-            client = New System.Net.WebClient
-            Try
-                client.DownloadFile("http://downloads.example/Temp/chromedriver.exe", Application.StartupPath & "\chromedriver.exe")
-            Catch ex As Exception
-                If File.Exists(Application.StartupPath & "\chromedriver.exe") Then File.Delete(Application.StartupPath & "\chromedriver.exe")
-                Me.Cursor = Cursors.Default
-                ShowMessage("Chrome Driver Update Failed." & vbCrLf & ex.Message)
-                Exit Sub
-            Finally
-                client.Dispose()
-            End Try
         End If
+        client = New System.Net.WebClient
+        Try
+            client.DownloadFile("http://downloads.example/Temp/chromedriver.exe", Application.StartupPath & "\chromedriver.exe")
+        Catch ex As Exception
+            If File.Exists(Application.StartupPath & "\chromedriver.exe") Then File.Delete(Application.StartupPath & "\chromedriver.exe")
+            If blnHadDriver Then My.Computer.FileSystem.RenameFile(Application.StartupPath & "\chromedriverOld.exe", "chromedriver.exe")
+            Me.Cursor = Cursors.Default
+            ShowMessage("Chrome Driver Update Failed." & vbCrLf & ex.Message)
+            Exit Sub
+        Finally
+            client.Dispose()
+        End Try
         Me.Cursor = Cursors.Default
         ShowMessage("Chrome Driver Update Successfully.")
     End Sub
