@@ -39,8 +39,8 @@ Public Class frmPreview
                 Dim DiskOpt As New DiskFileDestinationOptions
                 Dim WordOpt As New PdfRtfWordFormatOptions
                 ' The Word file sits beside the chosen PDF, e.g. C:\out\a.pdf gives C:\out\a.doc.
-                ' Conversion and deletion repeat this expression, so all three must stay alike.
-                DiskOpt.DiskFileName = Path.ChangeExtension(_SaveFileDialog.FileName, ".doc")
+                Dim strDocFile As String = Path.ChangeExtension(_SaveFileDialog.FileName, ".doc")
+                DiskOpt.DiskFileName = strDocFile
 
                 With Report.ReportToView.ExportOptions
                     .ExportDestinationType = ExportDestinationType.DiskFile
@@ -52,7 +52,7 @@ Public Class frmPreview
                 Dim Pdoc As PdfDocument = Nothing
                 Try
                     Report.ReportToView.Export()
-                    Pdoc = converter.ConvertToPDF(Path.ChangeExtension(_SaveFileDialog.FileName, ".doc"))
+                    Pdoc = converter.ConvertToPDF(strDocFile)
 
                     DiskOpt.DiskFileName = GalreRen_TDS.strSharedFolderPath & "\" & frmAssesseeIndex.txtTAN.Text & ".pdf"
 
@@ -61,7 +61,7 @@ Public Class frmPreview
                     If Pdoc IsNot Nothing Then Pdoc.Close()
                     converter.Dispose()
 
-                    File.Delete(Path.ChangeExtension(_SaveFileDialog.FileName, ".doc"))
+                    File.Delete(strDocFile)
                 End Try
 
                 MessageBox.Show("Export Successfully")

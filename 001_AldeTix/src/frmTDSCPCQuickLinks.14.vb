@@ -73,11 +73,7 @@ Partial Public Class frmTDSCPCQuickLinks
         ' Polls while the page body shows "Loading". It stops early if the browser is gone or the
         ' URL is empty, and DoEvents keeps the form responsive meanwhile.
         Do While driver.GetContent("body").ToString.Contains("Loading")
-            If blnChromeNothing = True Then
-                driver.DisposeForDriver(strWebbrowser)
-                Exit Sub
-            End If
-            If driver.Url = "" Then
+            If blnChromeNothing = True OrElse driver.Url = "" Then
                 driver.DisposeForDriver(strWebbrowser)
                 Exit Sub
             End If
