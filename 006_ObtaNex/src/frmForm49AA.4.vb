@@ -45,7 +45,7 @@ Partial Public Class frmForm49AA
 
 
         'Set Margin values
-        Call GetMargin("Form49A", x, y)
+        Call GetMargin("Form49AA", x, y)
         ' x and y are filled by GetMargin; with no stored margin they keep their default of 0.
         txtLeft.Text = CStr(x)
         txtTop.Text = CStr(y)
@@ -539,8 +539,8 @@ Err_Handler:
             Call AddUpdateMargin("Form49AA", CShort(Val(txtLeft.Text)), CShort(Val(txtTop.Text)))
         End If
 
-        ' The previous report document is dropped before a fresh one is loaded, so no data from an
-        ' earlier form carries over.
+        ' The previous report document is closed and dropped before a fresh one is loaded, so no
+        ' data from an earlier form carries over.
         If Report.ReportToView IsNot Nothing Then
             Report.ReportToView.Close()
             Report.ReportToView.Dispose()
@@ -730,7 +730,7 @@ Err_Handler:
         End If
 
         rsData("ID49AA") = Val(lblID.Text)
-        rsData("AssesseeName") = txt1CertifyingName.Text
+        rsData("AssesseeName") = strAssesseeName
         rsData("AssesseeNo") = Val(lblAssesseeNo.Text)
         rsData("doctype") = txt1Type.Text
         rsData("CertifyingName") = txt1CertifyingName.Text
