@@ -239,8 +239,8 @@ err_Renamed:
 
 
         ' The first checked box in this order wins, and its caption text is what gets stored, so
-        ' changing a caption changes the stored value. When no box is checked, the column is not
-        ' touched: it stays DBNull on a new row and keeps its saved text on an existing one.
+        ' changing a caption changes the stored value. When no box is checked, the column is set
+        ' to DBNull on both a new row and an existing one.
         If chkCentralStateGovt.Checked = True Then
             row("CentralStateGovtTick") = chkCentralStateGovt.Text
         Else
@@ -252,6 +252,8 @@ err_Renamed:
                 Else
                     If chkCentralStateGovt3.Checked = True Then
                         row("CentralStateGovtTick") = chkCentralStateGovt3.Text
+                    Else
+                        row("CentralStateGovtTick") = DBNull.Value
                     End If
                 End If
             End If
@@ -264,12 +266,14 @@ err_Renamed:
         row("GovtPersonResponsible") = txtGovtPersonResponsible.Text
 
         ' Same rule as CentralStateGovtTick: the first checked caption wins, and none checked
-        ' leaves the column unchanged.
+        ' clears the column.
         If chkStatutoryAutonomous1.Checked = True Then
             row("StatutoryAutonomousTick") = chkStatutoryAutonomous1.Text
         Else
             If chkStatutoryAutonomous2.Checked = True Then
                 row("StatutoryAutonomousTick") = chkStatutoryAutonomous2.Text
+            Else
+                row("StatutoryAutonomousTick") = DBNull.Value
             End If
         End If
 
@@ -277,7 +281,7 @@ err_Renamed:
         row("LAOrganization") = txtLAOrganization.Text
         row("LAPersonResponsible") = txtLAPersonResponsible.Text
 
-        ' Same rule: the first checked caption wins, and none checked leaves the column unchanged.
+        ' Same rule: the first checked caption wins, and none checked clears the column.
         If chkCompany1.Checked = True Then
             row("CompanyTick") = chkCompany1.Text
         Else
@@ -289,6 +293,8 @@ err_Renamed:
                 Else
                     If chkCompany4.Checked = True Then
                         row("CompanyTick") = chkCompany4.Text
+                    Else
+                        row("CompanyTick") = DBNull.Value
                     End If
                 End If
             End If
@@ -297,7 +303,7 @@ err_Renamed:
         row("CoName") = txtCoName.Text
         row("CoPersonResponsible") = txtCoPersonResponsible.Text
 
-        ' Same rule: the first checked caption wins, and none checked leaves the column unchanged.
+        ' Same rule: the first checked caption wins, and none checked clears the column.
         If chkCoBranchDivision1.Checked = True Then
             row("CoBranchDivisionTick") = chkCoBranchDivision1.Text
         Else
@@ -309,6 +315,8 @@ err_Renamed:
                 Else
                     If chkCoBranchDivision4.Checked = True Then
                         row("CoBranchDivisionTick") = chkCoBranchDivision4.Text
+                    Else
+                        row("CoBranchDivisionTick") = DBNull.Value
                     End If
                 End If
             End If
@@ -319,16 +327,18 @@ err_Renamed:
         row("CoBranchLocation") = txtCoBranchLocation.Text
         row("CoBranchPersonResponsible") = txtCoBranchPersonResponsible.Text
 
-        ' Same rule: the first checked caption wins, and none checked leaves the column unchanged.
+        ' Same rule: the first checked caption wins, and none checked clears the column.
         If chkIndividualHUF1.Checked = True Then
             row("IndividualHUFTick") = chkIndividualHUF1.Text
         Else
             If chkIndividualHUF2.Checked = True Then
                 row("IndividualHUFTick") = chkIndividualHUF2.Text
+            Else
+                row("IndividualHUFTick") = DBNull.Value
             End If
         End If
 
-        ' Same rule: the first checked caption wins, and none checked leaves the column unchanged.
+        ' Same rule: the first checked caption wins, and none checked clears the column.
         If chkIndividualBranchPrefix1.Checked = True Then
             row("IndividualBranchPrefixTick") = chkIndividualBranchPrefix1.Text
         Else
@@ -337,6 +347,8 @@ err_Renamed:
             Else
                 If chkIndividualBranchPrefix3.Checked = True Then
                     row("IndividualBranchPrefixTick") = chkIndividualBranchPrefix3.Text
+                Else
+                    row("IndividualBranchPrefixTick") = DBNull.Value
                 End If
             End If
         End If
@@ -345,16 +357,18 @@ err_Renamed:
         row("FirstName") = txtFirstName.Text
         row("MiddleName") = txtMiddleName.Text
 
-        ' Same rule: the first checked caption wins, and none checked leaves the column unchanged.
+        ' Same rule: the first checked caption wins, and none checked clears the column.
         If chkIndividualHUFBranch1.Checked = True Then
             row("IndividualHUFBranchTick") = chkIndividualHUFBranch1.Text
         Else
             If chkIndividualHUFBranch2.Checked = True Then
                 row("IndividualHUFBranchTick") = chkIndividualHUFBranch2.Text
+            Else
+                row("IndividualHUFBranchTick") = DBNull.Value
             End If
         End If
 
-        ' Same rule: the first checked caption wins, and none checked leaves the column unchanged.
+        ' Same rule: the first checked caption wins, and none checked clears the column.
         If chkIndividualPrefix1.Checked = True Then
             row("IndividualPrefixTick") = chkIndividualPrefix1.Text
         Else
@@ -363,6 +377,8 @@ err_Renamed:
             Else
                 If chkIndividualPrefix3.Checked = True Then
                     row("IndividualPrefixTick") = chkIndividualPrefix3.Text
+                Else
+                    row("IndividualPrefixTick") = DBNull.Value
                 End If
             End If
         End If
@@ -386,12 +402,14 @@ err_Renamed:
         row("TelNo") = txtTelNo.Text
         row("Email") = txtEmail.Text
 
-        ' Same rule: the first checked caption wins, and none checked leaves the column unchanged.
+        ' Same rule: the first checked caption wins, and none checked clears the column.
         If chkNationality1.Checked = True Then
             row("Nationality") = chkNationality1.Text
         Else
             If chkNationality2.Checked = True Then
                 row("Nationality") = chkNationality2.Text
+            Else
+                row("Nationality") = DBNull.Value
             End If
         End If
 
