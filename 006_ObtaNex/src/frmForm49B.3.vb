@@ -30,7 +30,7 @@ Partial Public Class frmForm49B
             txtAOCode.Text = IIf(IsDBNull(dt.Rows(0).Item("AOCode")), "", dt.Rows(0).Item("AOCode"))
             txtRangeCode.Text = IIf(IsDBNull(dt.Rows(0).Item("RangeCode")), "", dt.Rows(0).Item("RangeCode"))
             txtAONumber.Text = IIf(IsDBNull(dt.Rows(0).Item("AONumber")), "", dt.Rows(0).Item("AONumber"))
-            txtAreaCode.Text = IIf(IsDBNull(dt.Rows(0).Item("AOCode")), "", dt.Rows(0).Item("AOCode"))
+            txtAreaCode.Text = IIf(IsDBNull(dt.Rows(0).Item("AreaCode")), "", dt.Rows(0).Item("AreaCode"))
             txtAOType.Text = IIf(IsDBNull(dt.Rows(0).Item("AOType")), "", dt.Rows(0).Item("AOType"))
             txtNameOfApplicant.Text = IIf(IsDBNull(dt.Rows(0).Item("ApplicantName")), "", dt.Rows(0).Item("ApplicantName"))
 
