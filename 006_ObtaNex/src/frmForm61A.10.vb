@@ -47,6 +47,7 @@ Partial Public Class frmForm61A
         If OpenSaveDialog(txtName.Text, "61A") = False Then
             Exit Sub
         End If
+        On Error GoTo Err1
         Dim strDistrictCode As String
         Dim strPreviousPan As String
         Dim strLine As String
@@ -310,14 +311,14 @@ Partial Public Class frmForm61A
                 Dim dtrGetTotalTrans As SqlDataReader
                 dtrGetTotalTrans = GetReader(strSql)
                 If dtrGetTotalTrans.Read Then
-                    dblTotalTransAmount = dtrGetTotalTrans!TotalValueOfTransaction - dtrGetTotalTrans!PrevTotalTransAmount
+                    dblTotalTransAmount = IIf(IsDBNull(dtrGetTotalTrans!TotalValueOfTransaction), 0, dtrGetTotalTrans!TotalValueOfTransaction) - IIf(IsDBNull(dtrGetTotalTrans!PrevTotalTransAmount), 0, dtrGetTotalTrans!PrevTotalTransAmount)
                 End If
                 dtrGetTotalTrans.Close()
             Else
                 Dim dtrGetTotalTrans As MySqlDataReader
                 dtrGetTotalTrans = GetReaderMysql(strSql)
                 If dtrGetTotalTrans.Read Then
-                    dblTotalTransAmount = dtrGetTotalTrans!TotalValueOfTransaction - dtrGetTotalTrans!PrevTotalTransAmount
+                    dblTotalTransAmount = IIf(IsDBNull(dtrGetTotalTrans!TotalValueOfTransaction), 0, dtrGetTotalTrans!TotalValueOfTransaction) - IIf(IsDBNull(dtrGetTotalTrans!PrevTotalTransAmount), 0, dtrGetTotalTrans!PrevTotalTransAmount)
                 End If
                 dtrGetTotalTrans.Close()
             End If
