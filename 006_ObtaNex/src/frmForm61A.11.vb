@@ -38,6 +38,7 @@ Partial Public Class frmForm61A
         If Not OpenSaveDialog(txtName.Text, "61A") = True Then
             Exit Sub
         End If
+        On Error GoTo L1
 
         Dim strState As String = ""
 
@@ -325,13 +326,13 @@ Partial Public Class frmForm61A
             If Not blnIsMySql Then
                 Dim dRead As SqlClient.SqlDataReader = GetReader(strQuery)
                 If dRead.Read Then
-                    dblTotalAmount = dRead!TotalValueOfTransaction - dRead!PrevTotalTransAmount
+                    dblTotalAmount = IIf(IsDBNull(dRead!TotalValueOfTransaction), 0, dRead!TotalValueOfTransaction) - IIf(IsDBNull(dRead!PrevTotalTransAmount), 0, dRead!PrevTotalTransAmount)
                 End If
                 dRead.Close()
             Else
                 Dim dRead As MySql.Data.MySqlClient.MySqlDataReader = GetReaderMysql(strQuery)
                 If dRead.Read Then
-                    dblTotalAmount = dRead!TotalValueOfTransaction - dRead!PrevTotalTransAmount
+                    dblTotalAmount = IIf(IsDBNull(dRead!TotalValueOfTransaction), 0, dRead!TotalValueOfTransaction) - IIf(IsDBNull(dRead!PrevTotalTransAmount), 0, dRead!PrevTotalTransAmount)
                 End If
                 dRead.Close()
             End If
@@ -414,6 +415,7 @@ L0:
         FileClose(2)
         Exit Sub
 
+L1:
         MsgBox("Error at frmForm61A - GenerateAIRTxtFileNew " & vbCrLf & Err.Description)
         Resume L0
 
