@@ -521,10 +521,14 @@ Errhand:
     End Sub
 
     ''' <summary>
-    ''' MaskInputRejected fires only when the mask rejects a keystroke, so accepted edits to this
-    ''' box do not set the flag.
+    ''' MaskInputRejected fires only when the mask rejects a keystroke; accepted edits to this
+    ''' box set the flag through TextChanged below.
     ''' </summary>
     Private Sub mskCITLetterDate_MaskInputRejected(ByVal sender As Object, ByVal e As System.Windows.Forms.MaskInputRejectedEventArgs) Handles mskCITLetterDate.MaskInputRejected
+        blnForm61AChanged = True
+    End Sub
+
+    Private Sub mskCITLetterDate_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles mskCITLetterDate.TextChanged
         blnForm61AChanged = True
     End Sub
 
@@ -589,6 +593,10 @@ Errhand:
     End Sub
 
     Private Sub txtDate_MaskInputRejected(ByVal sender As Object, ByVal e As System.Windows.Forms.MaskInputRejectedEventArgs) Handles txtDate.MaskInputRejected
+        blnForm61AChanged = True
+    End Sub
+
+    Private Sub txtDate_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDate.TextChanged
         blnForm61AChanged = True
     End Sub
 
