@@ -387,6 +387,7 @@ Partial Public Class frmForm61A
                         End If
                     Next
                 Else
+                    txtError.Text = ""
 
                     For lnFirst As Integer = 0 To sprTranDetail_Sheet1.NonEmptyRowCount - 1
                         Application.DoEvents()
