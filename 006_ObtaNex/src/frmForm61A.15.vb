@@ -23,6 +23,7 @@ Partial Public Class frmForm61A
         ' The file is chosen and opened before this prompt, and answering No leaves the table
         ' unchanged.
         If MsgBox("This will clear the Transaction Table and Fill from the File you are importing." & vbCrLf & "Do you want to continue?", MsgBoxStyle.YesNo + MsgBoxStyle.Information, "TaxPro e-TDS") = MsgBoxResult.No Then
+            objStream.Close()
             Me.Cursor = Cursors.Default
             Exit Sub
         End If
@@ -57,9 +58,9 @@ Partial Public Class frmForm61A
             ' so SrNo can have gaps: a blank fourth line makes the fifth line SrNo 3.
             If Not mstrInputLine = "" And mintCount >= 3 Then
 
-                ' The column list is fetched only once, on the third line. Any return type other
+                ' The column list is fetched only once, on the first line imported. Any return type other
                 ' than Original gets the Last* columns, but only Revised fills them.
-                If mintCount = 3 Then
+                If rsTemp.Columns.Count = 0 Then
                     Dim mstrSelectField As String = ""
                     If cboReturnType.Text = "Original" Then
                         mstrSelectField = "ID,AssesseeNo,SrNo,ReturnType,JointTransPartyCount,RevisionMode,TransactionDetailRecordNo,DateOfTransaction,TPName,TPPAN," &
@@ -173,11 +174,10 @@ Partial Public Class frmForm61A
                 TransRow("OffPIN") = mstrArrayLine(29).ToString.Trim
 
                 ' Previous values occupy fields 30 to 59 in the same order as the current ones,
-                ' plus the revision mode at 31.
+                ' plus the revision mode at 31, which the table has no column for.
                 If cboReturnType.Text = "Revised" Then
 
                     TransRow("LastJointTransPartyCount") = Val(mstrArrayLine(30).ToString.Trim)
-                    TransRow("LastRevisionMode") = mstrArrayLine(31).ToString.Trim
                     TransRow("LastTransactionDetailRecordNo") = mstrArrayLine(32).ToString.Trim
                     If IsDate(mstrArrayLine(33).ToString.Trim) Then
                         TransRow("LastDateOfTransaction") = CDate(mstrArrayLine(33).ToString.Trim).ToString("dd/MM/yyyy")
@@ -251,6 +251,7 @@ Partial Public Class frmForm61A
         lblStatus.Text = "AIR Transaction Tab Delimited File Imported Successfully"
 
 ExitPart:
+        If objStream IsNot Nothing Then objStream.Close()
         Me.Cursor = Cursors.Default
         Exit Sub
 ErrPart:
