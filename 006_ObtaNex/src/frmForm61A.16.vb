@@ -25,6 +25,7 @@ Partial Public Class frmForm61A
         ' fields a line can have.
         Dim strArray(100) As String
         Dim dt As New DataTable
+        Dim blnReturnTypeEnabled As Boolean = cboReturnType.Enabled
         Cursor = Cursors.WaitCursor
         OpenFD.Filter = "AIR Transaction Tab Delimited Files (*.txt)| *.txt"
         OpenFD.FilterIndex = 1
@@ -46,6 +47,7 @@ Partial Public Class frmForm61A
         ' connection.
         DataGateway.CheckDatabaseConnection()
         intLine = 0
+        cboReturnType.Enabled = False
         ' If the dialog was cancelled, FileName is empty and OpenText raises here, which jumps to
         ' ERS before the delete below runs.
         Using sctr As StreamReader = File.OpenText(OpenFD.FileName)
@@ -63,14 +65,14 @@ Partial Public Class frmForm61A
             Do Until strData Is Nothing
                 ' The first three lines of the file are skipped as header lines, and data starts
                 ' at the fourth.
-                If intLine >= 3 Then
+                If intLine >= 3 AndAlso strData.Trim.Length > 0 Then
 
                     strArray = Split(strData, vbTab)
                     If strArray.Length > 0 Then
                         ' The schema is built once, on the first data row. A Revised schema adds
                         ' the Last* columns that hold the earlier copy of each record. Any return
                         ' type other than "Original" gets this wider schema.
-                        If intLine = 3 Then
+                        If dt.Columns.Count = 0 Then
                             If cboReturnType.Text = "Original" Then
                                 dt.Columns.Add("AssesseeNo")
                                 dt.Columns.Add("SrNo")
@@ -718,6 +720,7 @@ Partial Public Class frmForm61A
         LoadTransDetails()
         lblStatus.Text = "AIR Transaction Tab Delimited File Imported Successfully"
 EH:
+        cboReturnType.Enabled = blnReturnTypeEnabled
         Cursor = System.Windows.Forms.Cursors.Default
         Exit Sub
 ERS:
