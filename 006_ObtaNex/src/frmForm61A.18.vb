@@ -172,7 +172,7 @@ Partial Public Class frmForm61A
             dr = Connect.GetReader(sqlstmt)
             'Each row returned is an error, so insert error message into the error textbox.
             Do While dr.Read
-                r = IIf(IsDBNull(dr("SrNo")) = True, "", dr("SrNo"))
+                r = IIf(IsDBNull(dr("SrNo")) = True, 0, dr("SrNo"))
                 blnErrExists = True
                 txtError.Text = txtError.Text & vbCrLf & lngErrCount & ".  Transaction Details Row No. :" & r & " Joint Transaction Party Count must be >= 1 if Transaction Amount > 0" & vbCrLf
                 lngErrCount = lngErrCount + 1
@@ -183,7 +183,7 @@ Partial Public Class frmForm61A
             dsMysql = Connect.GetReaderMysql(sqlstmt)
             'Each row returned is an error, so insert error message into the error textbox.
             Do While dsMysql.Read
-                r = IIf(IsDBNull(dsMysql("SrNo")) = True, "", dsMysql("SrNo"))
+                r = IIf(IsDBNull(dsMysql("SrNo")) = True, 0, dsMysql("SrNo"))
                 blnErrExists = True
                 txtError.Text = txtError.Text & vbCrLf & lngErrCount & ".  Transaction Details Row No. :" & r & " Joint Transaction Party Count must be >= 1 if Transaction Amount > 0" & vbCrLf
                 lngErrCount = lngErrCount + 1
@@ -213,11 +213,11 @@ Partial Public Class frmForm61A
                     If vas > 0 Then
                         ' The financial-year window runs from 1 April of the first four characters
                         ' of lblFY to 31 March of the last four. For example, "2016-2017" gives
-                        ' 01/04/2016 to 31/03/2017. CDate reads these strings with the current
-                        ' culture, so day/month order is assumed. A date cell that CDate cannot
+                        ' 01/04/2016 to 31/03/2017. The bounds are built with DateSerial, and CDate
+                        ' reads the cell text with the current culture. A date cell that CDate cannot
                         ' read raises an error that jumps to ErrPart, and the remaining rows are
                         ' not checked.
-                        If ((CDate(sprTranDetail_Sheet1.Cells(r, 3).Text) > CDate("31/03/" & Strings.Right(Replace(lblFY.Text, "-", "_"), 4)) Or CDate(sprTranDetail_Sheet1.Cells(r, 3).Text) < CDate("01/04/" & Strings.Left(Replace(lblFY.Text, "-", "_"), 4))) And vas > 0) Then
+                        If ((CDate(sprTranDetail_Sheet1.Cells(r, 3).Text) > DateSerial(CInt(Strings.Right(Replace(lblFY.Text, "-", "_"), 4)), 3, 31) Or CDate(sprTranDetail_Sheet1.Cells(r, 3).Text) < DateSerial(CInt(Strings.Left(Replace(lblFY.Text, "-", "_"), 4)), 4, 1)) And vas > 0) Then
                             blnErrExists = True
                             txtError.Text = txtError.Text & vbCrLf & lngErrCount & ".  Transaction Details Row No. :" & r & " Date of Transaction Must be within the F.Y. for which you are fling the return." & vbCrLf
                             lngErrCount = lngErrCount + 1
