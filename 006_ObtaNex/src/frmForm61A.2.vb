@@ -495,12 +495,6 @@ Partial Public Class frmForm61A
         dtCode.Rows.Add(dr)
 
         ' Bihar rows carry state code 05.
-        dr = dtCode.NewRow
-        dr("StateCode") = "05"
-        dr("StateName") = UCase("Bihar")
-        dr("DistrictCode") = "040235"
-        dr("DistrictName") = UCase("Tinsukia")
-        dtCode.Rows.Add(dr)
 
         dr = dtCode.NewRow
         dr("StateCode") = "05"
@@ -2877,13 +2871,6 @@ Partial Public Class frmForm61A
         dr("DistrictName") = UCase("Kendrapara")
         dtCode.Rows.Add(dr)
 
-
-        dr = dtCode.NewRow
-        dr("StateCode") = "24"
-        dr("StateName") = UCase("Orissa")
-        dr("DistrictCode") = "240170"
-        dr("DistrictName") = UCase("Kendrapara")
-        dtCode.Rows.Add(dr)
 
         dr = dtCode.NewRow
         dr("StateCode") = "24"
