@@ -287,6 +287,7 @@ errhandler:
             lngLastID = Int(i + 0.1)
 
             If lngLastID > 0 And lngLastID <> lngPrevLastID Then
+                UpdateDataSet(strSQL, dt)
                 dt = GetTable(strSQL)
                 dt.AcceptChanges()
                 lngPrevLastID = lngLastID
@@ -298,7 +299,7 @@ errhandler:
         lblStatus.Text = "Please wait : Saving all Records in Database"
         Application.DoEvents()
 
-        dt = GetTable(strSQL)
+        UpdateDataSet(strSQL, dt)
         Application.DoEvents()
 
         lblStatus.Text = "Please wait : Loading All Updated Records"
