@@ -99,7 +99,7 @@ Err:
 
         btnSave.Enabled = False
         ' The rotating-text timer on frmAssesseeIndex is paused while saving. It is re-enabled
-        ' only after both saves return.
+        ' once the save ends, whether or not it succeeded.
         frmAssesseeIndex.timRotateText.Enabled = False
         ' The filer details are saved before the transaction rows.
         Call SaveForm61AInfo()
@@ -116,6 +116,8 @@ Err:
 
 L0:
         blnLoadingTransaction = False
+        btnSave.Enabled = True
+        frmAssesseeIndex.timRotateText.Enabled = True
 
         Me.Cursor = Cursors.Default
         Exit Sub
@@ -187,6 +189,7 @@ Err:
                     ' or deleted.
                     If lstrFVUString(3) = "R" Then
                         MsgBox("Not Original Return FVU File. Please select Original Return FVU file .", vbInformation)
+                        AIRFile.Close()
                         Me.Cursor = Cursors.Default
                         Exit Sub
                     End If
@@ -196,6 +199,7 @@ Err:
                     If Strings.Left(lstrFVUString(20), 4) < "2013" Then
 
                         MsgBox("Only File from F.Y. 2013-14 Onwards will be imported in this software")
+                        AIRFile.Close()
                         Me.Cursor = Cursors.Default
                         Exit Sub
                     End If
@@ -279,6 +283,7 @@ Err:
 
         Call CalculateTotal()
 L1:
+        If Not AIRFile Is Nothing Then AIRFile.Close()
         blnForm61ATransactionChange = False
         Me.Cursor = Cursors.Default
         Exit Sub
