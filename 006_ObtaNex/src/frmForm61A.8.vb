@@ -254,6 +254,8 @@ Partial Public Class frmForm61A
                 dr("OffState") = "UTTARANCHAL"
             Case "35"
                 dr("OffState") = "JHARKHAND"
+            Case "36"
+                dr("OffState") = "TELANGANA"
             Case "99"
                 dr("OffState") = "OVERSEAS"
             Case Else
@@ -488,6 +490,8 @@ Partial Public Class frmForm61A
                     dr("LastOffState") = "UTTARANCHAL"
                 Case "35"
                     dr("LastOffState") = "JHARKHAND"
+                Case "36"
+                    dr("LastOffState") = "TELANGANA"
                 Case "99"
                     dr("LastOffState") = "OVERSEAS"
                 Case Else
