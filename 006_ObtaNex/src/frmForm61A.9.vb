@@ -15,9 +15,9 @@ Partial Public Class frmForm61A
             ' Codes 1 to 9 are accepted with or without a leading zero. Any unknown code gives an
             ' empty string.
             Case "01", "1"
-                CodeToStateName = " AndAMAN & NICOBAR"
+                CodeToStateName = "ANDAMAN & NICOBAR"
             Case "02", "2"
-                CodeToStateName = " AndHRA PRADESH"
+                CodeToStateName = "ANDHRA PRADESH"
             Case "03", "3"
                 CodeToStateName = "ARUNACHAL PRADESH"
             Case "04", "4"
