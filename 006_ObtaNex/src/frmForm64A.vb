@@ -393,7 +393,6 @@ L1:
 
             txtProportionOf9To8.Text = IIf(IsDBNull(rsRow("Proportion1")), "", rsRow("Proportion1"))
             txtSec10Income.Text = IIf(IsDBNull(rsRow("InterestIncome")), "", rsRow("InterestIncome"))
-            cboYesno.Text = IIf(IsDBNull(rsRow("Proportion1")), "", rsRow("Proportion1"))
             txtDividendIncome.Text = IIf(IsDBNull(rsRow("DividendIncome")), "", rsRow("DividendIncome"))
             txtOtherIncome.Text = IIf(IsDBNull(rsRow("OtherIncome")), "", rsRow("OtherIncome"))
             txtProportionOf13To8.Text = IIf(IsDBNull(rsRow("Proportion2")), "", rsRow("Proportion2"))
