@@ -118,6 +118,10 @@ L1:
         End If
 
         'Pass Data to Crystal Report for Printing
+        If Report.ReportToView IsNot Nothing Then
+            Report.ReportToView.Close()
+            Report.ReportToView.Dispose()
+        End If
         Report.ReportToView = Nothing
         Report.ReportToView = New ReportDocument
         Report.ReportToView.Load(Application.StartupPath & "\Reports\Form64B.rpt", OpenReportMethod.OpenReportByDefault)
