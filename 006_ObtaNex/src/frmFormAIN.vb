@@ -429,8 +429,9 @@ L1:     MsgBox("Error at frmFormAIN : btnPreview_Click " & vbCrLf & Err.Descript
         frmPrint.Show()
 L0:
         Exit Sub
-' Unlike preview, a failure here shows no message.
+' As in preview, a failure here shows a message.
 L1:
+        MsgBox("Error at frmFormAIN : btnPrint_Click " & vbCrLf & Err.Description, vbInformation)
         Resume L0
     End Sub
     Private Sub PopulateAIN()
@@ -462,6 +463,7 @@ L1:
         SetCrText(ReportToView, "txtVerCITName", txtVerCITName.Text)
         SetCrText(ReportToView, "txtVerName", txtVerName.Text)
         SetCrText(ReportToView, "mskDate", mskDate.Text)
+        SetCrText(ReportToView, "mskDate1", mskDate1.Text)
 
         SetCrText(ReportToView, "cmbState", cmbState.Text)
 
