@@ -1799,6 +1799,7 @@ Partial Public Class frmITR1
         ' The FileStream is closed after the document is closed, so that the data written at Close
         ' reaches the file.
         fs.Close()
+        reader.Close()
     End Sub
 
 End Class
