@@ -195,6 +195,7 @@ Partial Public Class frmITR1
         If sval <> "" Then
             fillpages.ShowTextAligned(Element.ALIGN_JUSTIFIED, sval, 345, 342 - 0, 0)
         End If
+        fillpages.EndText()
         If sprBA_Sheet1.Cells(0, 7).Value = True Then
             fillpages.SetFontAndSize(bf, 60)
             img.SetAbsolutePosition(480, 342 - 0)
@@ -202,6 +203,7 @@ Partial Public Class frmITR1
         End If
         ' Lays out the column text prepared above, after the rest of this row's fields.
         clm.Go()
+        fillpages.BeginText()
 
         fillpages.SetFontAndSize(bf, 8)
         fillpages.SetCharacterSpacing(0)
@@ -229,12 +231,14 @@ Partial Public Class frmITR1
         If sval <> "" Then
             fillpages.ShowTextAligned(Element.ALIGN_JUSTIFIED, sval, 345, 322 - 0, 0)
         End If
+        fillpages.EndText()
         If sprBA_Sheet1.Cells(1, 7).Value = True Then
             fillpages.SetFontAndSize(bf, 60)
             img.SetAbsolutePosition(480, 322 - 0)
             fillpages.AddImage(img)
         End If
         clm.Go()
+        fillpages.BeginText()
 
         fillpages.SetFontAndSize(bf, 8)
         fillpages.SetCharacterSpacing(0)
@@ -278,5 +282,6 @@ Partial Public Class frmITR1
         ' Closing the document writes the finished PDF. The stream is closed only afterwards.
         document.Close()
         fs.Close()
+        reader.Close()
     End Sub
 End Class
