@@ -114,7 +114,9 @@ Partial Public Class frmITR1
             strData = sprTDS1_Sheet1.Cells(icntr, 4).Text
             pdfContentByte.SetCharacterSpacing(0)
             pdfContentByte.ShowTextAligned(2, strData, 526, yCordinate, 0)
+            pdfContentByte.EndText()
             objcolumn.Go()
+            pdfContentByte.BeginText()
             yCordinate = yCordinate - 18
         Next
 
@@ -302,6 +304,7 @@ Partial Public Class frmITR1
         ' before the stream is closed.
         Document.Close()
         FileStream.Close()
+        Reader.Close()
     End Sub
 #End Region
 
