@@ -335,18 +335,18 @@ Partial Public Class frmITR1
 
             'Tax deducted
             xitrcb.SetFontAndSize(xitrfont, 20)
-            ' Val turns the cell into a Double and the assignment turns it back into text. An
-            ' empty or non-numeric cell becomes "0", drawn in the rightmost box, and a fraction
-            ' keeps its "." as one box, e.g. 1500.5 gives six characters.
-            gstr = Val(sprTDS2_Sheet1.Cells(i, 5).Value)
+            ' Val turns the cell into a Double, rounded to whole rupees, and the assignment turns it
+            ' back into text. An empty or non-numeric cell becomes "0", drawn in the rightmost box,
+            ' and a fraction is rounded, e.g. 1500.5 gives "1501", four characters.
+            gstr = Math.Round(Val(sprTDS2_Sheet1.Cells(i, 5).Value), MidpointRounding.AwayFromZero)
             xitrcb.SetCharacterSpacing(0)
             For ipa = 0 To gstr.Length - 1
                 gchar = gstr.Substring(ipa, 1)
 
                 ' Right-aligns the amount in eight boxes: slot = index + 8 - length. For "1234",
                 ' index 0 lands in slot 4 (x=1268) and the last digit in slot 7 (x=1352). A value
-                ' longer than eight characters sends its leading characters below slot 0, into
-                ' Case Else.
+                ' longer than eight characters sends its leading characters below slot 0, where
+                ' they are not drawn.
                 Select Case ipa + 8 - gstr.Length
                     Case 0
                         xitrcb.ShowTextAligned(Element.ALIGN_JUSTIFIED, gchar, 1156, CSng(lintY + 10), 0)
@@ -364,14 +364,12 @@ Partial Public Class frmITR1
                         xitrcb.ShowTextAligned(Element.ALIGN_JUSTIFIED, gchar, 1324, CSng(lintY + 10), 0)
                     Case 7
                         xitrcb.ShowTextAligned(Element.ALIGN_JUSTIFIED, gchar, 1352, CSng(lintY + 10), 0)
-                    Case Else
-                        xitrcb.ShowTextAligned(Element.ALIGN_JUSTIFIED, "0", 1352, CSng(lintY + 10), 0)
                 End Select
             Next
 
             'Gross Amount
             xitrcb.SetFontAndSize(xitrfont, 20)
-            gstr = Val(sprTDS2_Sheet1.Cells(i, 6).Value)
+            gstr = Math.Round(Val(sprTDS2_Sheet1.Cells(i, 6).Value), MidpointRounding.AwayFromZero)
             xitrcb.SetCharacterSpacing(0)
             For ipa = 0 To gstr.Length - 1
                 gchar = gstr.Substring(ipa, 1)
@@ -393,14 +391,12 @@ Partial Public Class frmITR1
                         xitrcb.ShowTextAligned(Element.ALIGN_JUSTIFIED, gchar, 1578, CSng(lintY + 10), 0)
                     Case 7
                         xitrcb.ShowTextAligned(Element.ALIGN_JUSTIFIED, gchar, 1606, CSng(lintY + 10), 0)
-                    Case Else
-                        xitrcb.ShowTextAligned(Element.ALIGN_JUSTIFIED, "0", 1606, CSng(lintY + 10), 0)
                 End Select
             Next
 
             'TDS Deposited
             xitrcb.SetFontAndSize(xitrfont, 20)
-            gstr = Val(sprTDS2_Sheet1.Cells(i, 7).Value)
+            gstr = Math.Round(Val(sprTDS2_Sheet1.Cells(i, 7).Value), MidpointRounding.AwayFromZero)
             xitrcb.SetCharacterSpacing(0)
             For ipa = 0 To gstr.Length - 1
                 gchar = gstr.Substring(ipa, 1)
@@ -526,7 +522,7 @@ Partial Public Class frmITR1
 
                 'Tax Paid Amount
                 xitrcb.SetFontAndSize(xitrfont, 30)
-                gstr = Val(sprIT_Sheet1.Cells(i, 5).Value)
+                gstr = Math.Round(Val(sprIT_Sheet1.Cells(i, 5).Value), MidpointRounding.AwayFromZero)
                 xitrcb.SetCharacterSpacing(0)
                 For ipa = gstr.Length - 1 To 0 Step -1
                     gchar = gstr.Substring(ipa, 1)
@@ -561,6 +557,7 @@ Partial Public Class frmITR1
         xitrcb.EndText()
         xitrdoc.Close()
         xitrfs.Close()
+        xitrrdr.Close()
     End Sub
 
     Private Sub PopulateITRAY2016Page4()
@@ -697,7 +694,9 @@ Partial Public Class frmITR1
             xitrcb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, gstr, 526, lintY, 0)
             ' Go renders the column set up earlier. Calling it after the other cells does not move
             ' any of them.
+            xitrcb.EndText()
             ct.Go()
+            xitrcb.BeginText()
 
             ' Moves down one row for the next tenant. The text is lowered 22 units per row.
             lintY = lintY - 22
@@ -708,6 +707,7 @@ Partial Public Class frmITR1
         xitrcb.EndText()
         xitrdoc.Close()
         xitrfs.Close()
+        xitrrdr.Close()
     End Sub
 
 End Class
