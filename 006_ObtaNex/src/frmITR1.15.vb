@@ -292,7 +292,7 @@ Partial Public Class frmITR1
             ' Val gives a Double, and the assignment turns it into its string form. Digits are
             ' right-aligned into 8 boxes through slot = index + 8 - length. Example: "1500" puts
             ' index 0 in slot 4 (x 1351) and index 3 in slot 7 (x 1489).
-            Val1 = Val(sprTDS1_Sheet1.Cells(XRowIndex, 3).Value)
+            Val1 = Round(Val(sprTDS1_Sheet1.Cells(XRowIndex, 3).Value), MidpointRounding.AwayFromZero)
             cb.SetCharacterSpacing(0)
 
             For xRowCount = Val1.Length - 1 To 0 Step -1
@@ -323,7 +323,7 @@ Partial Public Class frmITR1
             cb.SetFontAndSize(font, 30)
 
             ' Same right-alignment into 8 boxes as the amount above, starting at x 1582.
-            Val1 = Val(sprTDS1_Sheet1.Cells(XRowIndex, 4).Value)
+            Val1 = Round(Val(sprTDS1_Sheet1.Cells(XRowIndex, 4).Value), MidpointRounding.AwayFromZero)
             cb.SetCharacterSpacing(0)
 
             For xRowCount = Val1.Length - 1 To 0 Step -1
@@ -358,5 +358,6 @@ Partial Public Class frmITR1
         ' Closing the document writes the page out to fs, so it must come before fs.Close.
         doc.Close()
         fs.Close()
+        reader.Close()
     End Sub
 End Class
