@@ -1071,8 +1071,6 @@ Partial Public Class frmITR1
                     cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, str, 301, 174, 0)
                 Case 11
                     cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, str, 307, 174, 0)
-                Case Else
-                    cb.ShowTextAligned(PdfContentByte.ALIGN_LEFT, str, 307, 174, 0)
             End Select
         Next
 
@@ -1404,6 +1402,7 @@ Partial Public Class frmITR1
         ' incomplete until this runs.
         pdfdoc.Close()
         fs.Close()
+        reader.Close()
 
     End Sub
 End Class
