@@ -162,6 +162,7 @@ Partial Public Class frmITR1
         cb.SetFontAndSize(font_noraml, 22.5)
 
         cb.SetFontAndSize(font_noraml, 18)
+        cb.EndText()
         ' img must be assigned before this point, or index 0-7 throws. Any other index places no
         ' mark.
         Select Case cboRetCode.SelectedIndex
@@ -190,6 +191,7 @@ Partial Public Class frmITR1
                 img.SetAbsolutePosition(525, 506)
                 cb.AddImage(img)
         End Select
+        cb.BeginText()
         ' A negative value prints its minus sign separately at x=400 and its magnitude
         ' right-aligned to 530. For example, -1500 prints "-" and "1500". Val reads only the
         ' leading number, so "1,50,000" gives 1 and blank text gives 0.
@@ -311,7 +313,7 @@ Partial Public Class frmITR1
         cb.SetCharacterSpacing(0)
         cb.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, text, 345, 187, 0)
 
-        ' This ends the text block opened after the template was drawn.
+        ' This ends the text block reopened after the return code mark was drawn.
         cb.EndText()
         ' Closing the document writes the finished PDF to the stream.
         doc.Close()
