@@ -322,9 +322,9 @@ Partial Public Class frmITR1
 
 				'paid amount 
 				cb.SetFontAndSize(bf, 20)
-				' Val turns the cell value into a Double, which is then stored as text. Val stops
-				' at the first character that is not part of a number.
-				ipan = Val(sprTDS2_Sheet1.Cells(nDataRow, 5).Value)
+				' Val turns the cell value into a Double, rounded to whole rupees, which is then
+				' stored as text. Val stops at the first character that is not part of a number.
+				ipan = Math.Round(Val(sprTDS2_Sheet1.Cells(nDataRow, 5).Value), MidpointRounding.AwayFromZero)
 				cb.SetCharacterSpacing(0)
 				For nPANDtlRow = 0 To ipan.Length - 1
 					stemp = ipan.Substring(nPANDtlRow, 1)
@@ -351,12 +351,12 @@ Partial Public Class frmITR1
 						Case 7
 							cb.ShowTextAligned(3, stemp, 1355, iyposition + 10, 0)
 						Case Else
-							cb.ShowTextAligned(3, "0", 1355, iyposition + 10, 0)
+							' Leading characters beyond the eight boxes are not drawn.
 					End Select
 				Next
 				'tax
 				cb.SetFontAndSize(bf, 20)
-				ipan = Val(sprTDS2_Sheet1.Cells(nDataRow, 6).Value)
+				ipan = Math.Round(Val(sprTDS2_Sheet1.Cells(nDataRow, 6).Value), MidpointRounding.AwayFromZero)
 				cb.SetCharacterSpacing(0)
 				For nPANDtlRow = 0 To ipan.Length - 1
 					stemp = ipan.Substring(nPANDtlRow, 1)
@@ -379,13 +379,13 @@ Partial Public Class frmITR1
 						Case 7
 							cb.ShowTextAligned(3, stemp, 1616, iyposition + 10, 0)
 						Case Else
-							cb.ShowTextAligned(3, "0", 1616, iyposition + 10, 0)
+							' Leading characters beyond the eight boxes are not drawn.
 					End Select
 				Next
 
 				'deposited
 				cb.SetFontAndSize(bf, 20)
-				ipan = Val(sprTDS2_Sheet1.Cells(nDataRow, 7).Value)
+				ipan = Math.Round(Val(sprTDS2_Sheet1.Cells(nDataRow, 7).Value), MidpointRounding.AwayFromZero)
 				cb.SetCharacterSpacing(0)
 				For nPANDtlRow = 0 To ipan.Length - 1
 					stemp = ipan.Substring(nPANDtlRow, 1)
@@ -495,7 +495,9 @@ Partial Public Class frmITR1
 			cb.SetCharacterSpacing(0)
 			cb.ShowTextAligned(2, ipan, 526, lydimension, 0)
 			' The wrapped address is drawn only here, after the amount columns are written.
+			cb.EndText()
 			objColumnText.Go()
+			cb.BeginText()
 			lydimension -= 22
 		Next
 		'Part C Tax depoited in respect of deemed income under section 115BBD.
@@ -516,7 +518,9 @@ Partial Public Class frmITR1
 			objParagraph = New Paragraph(ipan)
 			objParagraph.Font.Size = 7
 			objColumnText.SetSimpleColumn(objParagraph, 117, lydimension + 14, 224, 0, 10, 0)
+			cb.EndText()
 			objColumnText.Go()
+			cb.BeginText()
 
 			'Amount paid credited
 			cb.SetFontAndSize(bf, 7.5)
