@@ -49,6 +49,7 @@ Partial Public Class frmITR1
         Dim Outputfile As String = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "\ITR1_2016-6.pdf"
 
         Dim reader As New iTextSharp.text.pdf.PdfReader(Sourcefile)
+        On Error GoTo L1
         ' The output page takes page 1's size even though page 6 is the one imported.
         Dim objSize As iTextSharp.text.Rectangle = reader.GetPageSizeWithRotation(1)
         Dim doc As New iTextSharp.text.Document(objSize)
@@ -172,6 +173,13 @@ Partial Public Class frmITR1
         cb.EndText()
         doc.Close()
         fs.Close()
+        reader.Close()
+        Exit Sub
+L1:
+        Dim ex As Exception = Err.GetException()
+        If fs IsNot Nothing Then fs.Close()
+        reader.Close()
+        Throw ex
     End Sub
 #End Region
 
@@ -184,6 +192,7 @@ Partial Public Class frmITR1
         Dim reader As iTextSharp.text.pdf.PdfReader = Nothing
         Dim copyDoc As iTextSharp.text.Document = Nothing
         Dim copy As iTextSharp.text.pdf.PdfCopy = Nothing
+        Dim outStream As FileStream = Nothing
         Dim importedPage As iTextSharp.text.pdf.PdfImportedPage = Nothing
         Dim k As Short
 
@@ -211,7 +220,8 @@ Partial Public Class frmITR1
         copyDoc = New iTextSharp.text.Document(reader.GetPageSizeWithRotation(1))
 
         ' Create copy instance
-        copy = New iTextSharp.text.pdf.PdfCopy(copyDoc, New FileStream(Outputfile, FileMode.Create))
+        outStream = New FileStream(Outputfile, FileMode.Create)
+        copy = New iTextSharp.text.pdf.PdfCopy(copyDoc, outStream)
 
         ' Open document
         copyDoc.Open()
@@ -223,6 +233,7 @@ Partial Public Class frmITR1
         Next
 
         reader.Close()
+        reader = Nothing
 
         ' Pieces 2 to 5 are optional and skipped when absent. The ones present are appended after
         ' piece 1 in number order.
@@ -242,6 +253,7 @@ Partial Public Class frmITR1
                 Next
 
                 reader.Close()
+                reader = Nothing
             End If
         Next
 
@@ -265,6 +277,8 @@ L0:
         Exit Sub
 L1:
         MsgBox("ExtractAndMergeForm : " & Err.Description)
+        If outStream IsNot Nothing Then outStream.Close()
+        If reader IsNot Nothing Then reader.Close()
         ' Resume L0 clears the error and leaves the sub.
         Resume L0
     End Sub
@@ -280,6 +294,7 @@ L1:
         Dim reader As iTextSharp.text.pdf.PdfReader = Nothing
         Dim copyDoc As iTextSharp.text.Document = Nothing
         Dim copy As iTextSharp.text.pdf.PdfCopy = Nothing
+        Dim outStream As FileStream = Nothing
         Dim importedPage As iTextSharp.text.pdf.PdfImportedPage = Nothing
         Dim k As Short
 
@@ -305,7 +320,8 @@ L1:
         copyDoc = New iTextSharp.text.Document(reader.GetPageSizeWithRotation(1))
 
         ' Create copy instance
-        copy = New iTextSharp.text.pdf.PdfCopy(copyDoc, New FileStream(Outputfile, FileMode.Create))
+        outStream = New FileStream(Outputfile, FileMode.Create)
+        copy = New iTextSharp.text.pdf.PdfCopy(copyDoc, outStream)
 
         ' Open document
         copyDoc.Open()
@@ -317,6 +333,7 @@ L1:
         Next
 
         reader.Close()
+        reader = Nothing
 
         ' Pieces 2 to 6 are optional. Piece 6 is the file written by PopulateITRAY2016Page6.
         For k = 2 To 6
@@ -335,6 +352,7 @@ L1:
                 Next
 
                 reader.Close()
+                reader = Nothing
             End If
         Next
 
@@ -356,6 +374,8 @@ L0:
         Exit Sub
 L1:
         MsgBox("ExtractAndMergeFormAY2016 : " & Err.Description)
+        If outStream IsNot Nothing Then outStream.Close()
+        If reader IsNot Nothing Then reader.Close()
         Resume L0
     End Sub
 
