@@ -175,7 +175,7 @@ Partial Public Class frmITR1
                 txtTaxAfterRelief.Text = IIf(IsDBNull(.Item("TaxAfterRelief")), 0, .Item("TaxAfterRelief")).ToString
                 txt234A.Text = IIf(IsDBNull(.Item("Int234A")), 0, .Item("Int234A")).ToString
                 txt234B.Text = IIf(IsDBNull(.Item("Int234B")), 0, .Item("Int234B")).ToString
-                txt234B.Text = IIf(IsDBNull(.Item("Int234C")), 0, .Item("Int234C")).ToString
+                txt234C.Text = IIf(IsDBNull(.Item("Int234C")), 0, .Item("Int234C")).ToString
                 txtTotalTaxAndInterest.Text = IIf(IsDBNull(.Item("TotalTaxInterest")), 0, .Item("TotalTaxInterest")).ToString
                 txtTotalAdvTax.Text = IIf(IsDBNull(.Item("AdvPaid")), 0, .Item("AdvPaid")).ToString
                 txtTotalSATax.Text = IIf(IsDBNull(.Item("SAPaid")), 0, .Item("SAPaid")).ToString
