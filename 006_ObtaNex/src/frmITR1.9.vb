@@ -86,11 +86,11 @@ Partial Public Class frmITR1
         Me.txtSurcharge.Text = Math.Round(SurCg, 0)
     End Sub
     ''' <summary>
-    ''' Errors in any page step are ignored and later steps still run, so the merge runs with
-    ''' whatever pages were written.
+    ''' An error in any page step stops the preview, is reported and deletes the page files written
+    ''' so far, so the merge runs only when every page was written and never picks up a stale page.
     ''' </summary>
     Private Sub btnPreview_Click(sender As System.Object, e As System.EventArgs) Handles btnPreview.Click
-        On Error Resume Next
+        On Error GoTo PreviewFailed
         ' Only this exact label selects the older layout; every other assessment year uses the
         ' 2016 layout.
         If Me.lblAY.Text = "2015-2016" Then
@@ -120,6 +120,13 @@ Partial Public Class frmITR1
             End If
             Call ExtractAndMergeFormAY2016()
         End If
+        Exit Sub
+PreviewFailed:
+        MsgBox("Error at frmITR1 : btnPreview_Click " & vbCrLf & Err.Description, MsgBoxStyle.Information)
+        For k As Short = 1 To 6
+            Dim strPage As String = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "\ITR1_" & IIf(Me.lblAY.Text = "2015-2016", "2015-", "2016-") & k.ToString & ".pdf"
+            If File.Exists(strPage) Then My.Computer.FileSystem.DeleteFile(strPage)
+        Next
     End Sub
   
     ''' <summary>
@@ -139,6 +146,7 @@ Partial Public Class frmITR1
         If File.Exists(Nsource) Then
             My.Computer.FileSystem.DeleteFile(Nsource)
         End If
+        On Error GoTo SetupFailed
         Dim reader As New PdfReader(source)
         ' The new document takes the size and rotation of the template's first page, so the
         ' coordinates below land on its boxes.
@@ -156,8 +164,8 @@ Partial Public Class frmITR1
         Dim importedPage As PdfImportedPage = writer.GetImportedPage(reader, 1)
         contentByte.AddTemplate(importedPage, 0, 0)
         ' From here on, a failing draw step is skipped and the rest of the page is still drawn. An
-        ' error in the file setup above this line leaves this routine, and the caller's Resume
-        ' Next moves on to the next page.
+        ' error in the file setup above this line closes what was opened and is passed on to the
+        ' caller.
         On Error Resume Next
         contentByte.SetColorFill(BaseColor.BLACK)
         contentByte.SetFontAndSize(bfTimes, 8)
@@ -576,6 +584,13 @@ Partial Public Class frmITR1
         contentByte.EndText()
         doc.Close()
         fs.Close()
+        reader.Close()
+        Exit Sub
+SetupFailed:
+        Dim setupError As Exception = Err.GetException()
+        If fs IsNot Nothing Then fs.Close()
+        If reader IsNot Nothing Then reader.Close()
+        Throw setupError
 
 
     End Sub
