@@ -249,7 +249,7 @@ Partial Public Class frmNonSalaryNonResidence
         End If
     End Sub
     ''' <summary>
-    ''' Readies the sheet for a new entry. Cells(2, 9), Cells(4, 2), Cells(1, 11), Cells(2, 11) and
+    ''' Readies the sheet for a new entry. Cells(2, 9), Cells(4, 2) and
     ''' the PAN cell colour are not reset here, so they keep the last shown row's values.
     ''' </summary>
     Private Sub ClearTransaction()
@@ -308,6 +308,8 @@ Partial Public Class frmNonSalaryNonResidence
         sprEntry_Sheet1.Cells(0, 9).Text = ""
 
         sprEntry_Sheet1.Cells(0, 11).Text = ""
+        sprEntry_Sheet1.Cells(1, 11).Text = ""
+        sprEntry_Sheet1.Cells(2, 11).Text = ""
         sprEntry_Sheet1.Cells(3, 11).Text = ""
         sprEntry_Sheet1.Cells(4, 11).Text = ""
         sprEntry_Sheet1.Cells(5, 11).Text = ""
