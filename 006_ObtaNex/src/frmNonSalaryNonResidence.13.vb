@@ -18,6 +18,9 @@ Partial Public Class frmNonSalaryNonResidence
         Dim tableName As String = ""
         Dim strSql As String = ""
         Dim dt As New DataTable
+        ' Quote-safe copies of the branch and section texts used in the queries below
+        Dim cboBranch As New FilterText(EscapeSqlText(Me.cboBranch.Text))
+        Dim cboSection As New FilterText(EscapeSqlText(Me.cboSection.Text))
 
         If blnIsMySql = False Then
             tableName = "[TDS_NonResidentTDSTransaction_" & lblFY.Text & "]"
@@ -1033,5 +1036,19 @@ Partial Public Class frmNonSalaryNonResidence
         CalculateTDSAndChallanTotal()
 
     End Sub
+
+    Private Function EscapeSqlText(ByVal strValue As String) As String
+        If strValue Is Nothing Then Return ""
+        If blnIsMySql Then strValue = strValue.Replace("\", "\\")
+        Return strValue.Replace("'", "''")
+    End Function
+
+    Private Class FilterText
+        Public ReadOnly Text As String
+
+        Public Sub New(ByVal strText As String)
+            Text = strText
+        End Sub
+    End Class
 
 End Class
