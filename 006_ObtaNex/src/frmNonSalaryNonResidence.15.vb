@@ -382,6 +382,8 @@ Partial Public Class frmNonSalaryNonResidence
             End If
 
             ' Writing restarts at grid row 0 for this return type.
+            sprChallan_Sheet1.RowCount = 0
+            sprChallan_Sheet1.RowCount = 20
             i = 0
             If TaxPro_TDS.blnIsMySql = False Then
                 dr = Connect.GetReader(strSQL)
