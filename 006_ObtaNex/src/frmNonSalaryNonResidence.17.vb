@@ -169,13 +169,14 @@ Partial Public Class frmNonSalaryNonResidence
         End If
 
 
+        Try
         ' Nothing is deleted before this confirmation. Answering No leaves the database untouched.
         If MsgBox("This will clear Challan Details and TDS Transaction for the Selected Criterion from the Database." & vbCrLf & "Do you want to continue?", MsgBoxStyle.YesNo + MsgBoxStyle.Information, "TaxPro Forms") = MsgBoxResult.No Then
             Exit Sub
         End If
 
-        ' EndsWith is case-sensitive, so a name ending in ".TDS" is handled as a text file.
-        If strSelectedFile.EndsWith(".tds") = True Then
+        ' The extension is compared without regard to case, so ".TDS" is also a consolidated file.
+        If strSelectedFile.EndsWith(".tds", StringComparison.OrdinalIgnoreCase) = True Then
             strTypeOfFile = "Consolidate"
         Else
             strTypeOfFile = "Text"
@@ -390,6 +391,9 @@ Partial Public Class frmNonSalaryNonResidence
         ' This stores the default path built above, even when another file was picked in the
         ' dialog.
         strConsolidateFilePath27Q = strFilePath
+        Finally
+            objStreamReader.Close()
+        End Try
 
 
     End Sub
