@@ -15,6 +15,7 @@ Partial Public Class frmNonSalaryNonResidence
     ''' </summary>
     Private Sub ReadDeducteeDetails(FVUFields() As String, ByRef dtTDS As DataTable)
 
+        On Error GoTo ErrProc
         ' Lets the status label repaint while a long file is being imported.
         Application.DoEvents()
         ' Shows a 1-based record count.
@@ -98,6 +99,9 @@ Partial Public Class frmNonSalaryNonResidence
                         drTDS("ReturnSecCode") = "195"
                     Case "37"
 
+                        drTDS("TDSSection") = "194E"
+                        drTDS("NatureOfPayment") = "Payment to a non-resident foreign citizen sportsman/entertainer or non-resident sports association"
+                        drTDS("ReturnSecCode") = "195"
                     Case "49"
 
                         drTDS("TDSSection") = "195"
@@ -226,7 +230,7 @@ Partial Public Class frmNonSalaryNonResidence
             Case "LC1"
 
                 drTDS("TDSSection") = "194LC(2)(i)and(ia)"
-                drTDS("NatureOfPayment") = "Income under clause (i) and (ia) of sub-section (2) of section 194L"
+                drTDS("NatureOfPayment") = "Income under clause (i) and (ia) of sub-section (2) of section 194LC"
                 drTDS("ReturnSecCode") = "LC1"
 
             Case "LC2"
@@ -465,9 +469,11 @@ Partial Public Class frmNonSalaryNonResidence
                     drTDS("AmtSec194NFT3Crore") = FVUFields(48)
                 End If
 
-                ' Field 49 has no length check, so a Revised or Consolidate record for FY
-                ' 2023-2024 onward must have at least 50 fields or this line throws.
-                drTDS("TaxOptOut115BAC") = FVUFields(49)
+                ' Field 49 is written only if the record reaches that index, like the fields
+                ' above.
+                If FVUFields.Length > 49 Then
+                    drTDS("TaxOptOut115BAC") = FVUFields(49)
+                End If
             End If
 
         Else
@@ -523,9 +529,11 @@ Partial Public Class frmNonSalaryNonResidence
                     drTDS("AmtSec194NFT3Crore") = FVUFields(47)
                 End If
 
-                ' Field 48 has no length check, so a regular record for FY 2023-2024 onward must
-                ' have at least 49 fields or this line throws.
-                drTDS("TaxOptOut115BAC") = FVUFields(48)
+                ' Field 48 is written only if the record reaches that index, like the fields
+                ' above.
+                If FVUFields.Length > 48 Then
+                    drTDS("TaxOptOut115BAC") = FVUFields(48)
+                End If
             End If
 
         End If
