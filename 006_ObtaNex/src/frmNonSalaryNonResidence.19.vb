@@ -54,7 +54,7 @@ Partial Public Class frmNonSalaryNonResidence
             Case "05"
                 Return "AMERICAN SAMOA-05"
             Case "06"
-                Return " AndORRA-06"
+                Return "ANDORRA-06"
             Case "07"
                 Return "ANGOLA-07"
             Case "08"
