@@ -60,17 +60,17 @@ Partial Public Class frmNonSalaryNonResidence
         ' 400 leaves the column unset.
         If cboReturnType.Text = "Revised" Or strTypeOfFile = "Consolidate" Then
             drChallan.Item("Fees") = Val(FVUFields(39))
-            If FVUFields(40) = "200" Then
+            If FVUFields.Length > 40 AndAlso FVUFields(40) = "200" Then
                 drChallan.Item("MinorHead") = "200 - TDS payable by taxpayer"
-            ElseIf FVUFields(40) = "400" Then
+            ElseIf FVUFields.Length > 40 AndAlso FVUFields(40) = "400" Then
                 drChallan.Item("MinorHead") = "400 - TDS regular assessment (Raised by I. T, Dept.)"
             End If
 
         Else
             drChallan.Item("Fees") = Val(FVUFields(38))
-            If FVUFields(39) = "200" Then
+            If FVUFields.Length > 39 AndAlso FVUFields(39) = "200" Then
                 drChallan.Item("MinorHead") = "200 - TDS payable by taxpayer"
-            ElseIf FVUFields(39) = "400" Then
+            ElseIf FVUFields.Length > 39 AndAlso FVUFields(39) = "400" Then
                 drChallan.Item("MinorHead") = "400 - TDS regular assessment (Raised by I. T, Dept.)"
             End If
         End If
