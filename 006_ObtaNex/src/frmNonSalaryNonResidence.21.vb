@@ -72,7 +72,7 @@ Partial Public Class frmNonSalaryNonResidence
             strSecCode = ""
             If arrFilterOut Is Nothing Then
                 For introw = 0 To sprTransDetails_Sheet1.NonEmptyRowCount - 1
-                    If sprTransDetails_Sheet1.IsAnyCellInRowSelected(introw) = True Then
+                    If sprTransDetails_Sheet1.IsAnyCellInRowSelected(introw) = True AndAlso Val(sprTransDetails_Sheet1.Cells(introw, 19).Value) = 0 Then
                         If strSecCode = "" Then
                             strSecCode = Strings.Left(Trim(sprTransDetails_Sheet1.Cells(introw, 38).Text), 3)
                             If sprTransDetails_Sheet1.Cells(introw, 20).Text = "1" Then
@@ -109,7 +109,7 @@ Partial Public Class frmNonSalaryNonResidence
                 Next
             Else
                 For introw = 0 To arrFilterOut.Length - 1
-                    If sprTransDetails_Sheet1.IsAnyCellInRowSelected(arrFilterOut(introw)) = True Then
+                    If sprTransDetails_Sheet1.IsAnyCellInRowSelected(arrFilterOut(introw)) = True AndAlso Val(sprTransDetails_Sheet1.Cells(arrFilterOut(introw), 19).Value) = 0 Then
                         If strSecCode = "" Then
                             strSecCode = Strings.Left(Trim(sprTransDetails_Sheet1.Cells(arrFilterOut(introw), 38).Text), 3)
                             If sprTransDetails_Sheet1.Cells(arrFilterOut(introw), 20).Text = "1" Then
@@ -241,6 +241,10 @@ Partial Public Class frmNonSalaryNonResidence
         Dim strDedType As String
         Dim strDedCode As String
         Dim dtChallan As New DataTable
+        If cboQuarter.SelectedIndex = -1 Or cboReturnType.SelectedIndex = -1 Then
+            MsgBox("First Select the Quarter and ReturnType for which you want to Prepare the Challan", MsgBoxStyle.Information)
+            Exit Sub
+        End If
         If cboSection.Text = "All" Or cboSection.SelectedIndex = -1 Then
             If MsgBox("You have not selected the section for which you want to prepare the challan. Make sure that all the transaction you have selected are of same section and also make sure that deductee type must be same either company or non company" & vbNewLine & "Do you want to continue with All and Multiple Section? (If Yes Selected then Section will be Taken of First Transaction in Challan)" _
                           , MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.No Then Exit Sub
