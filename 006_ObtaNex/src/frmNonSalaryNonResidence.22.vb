@@ -15,6 +15,10 @@ Partial Public Class frmNonSalaryNonResidence
         ' A new ReportDocument is made on each preview. Several fields are set only on some
         ' branches, such as the company or non-company tick and the crore boxes, so reusing an old
         ' report could carry a previous challan's values over.
+        If ReportToView IsNot Nothing Then
+            ReportToView.Close()
+            ReportToView.Dispose()
+        End If
         ReportToView = Nothing
         ReportToView = New CrystalDecisions.CrystalReports.Engine.ReportDocument
 
@@ -262,9 +266,9 @@ Partial Public Class frmNonSalaryNonResidence
             Application.DoEvents()
         End While
         MsgBox("Save the challan file in the same folder where you will save the text file of the e-TDS Return", MsgBoxStyle.Information)
-        ' This loop waits until the TAN search page has loaded its TAN_NO field, which can only
-        ' happen after the user moves on from the message above.
-        While frmWeb.WebBrowser1.Document.GetElementById("TAN_NO").Name.ToString = ""
+        ' While the page is still loading, this loop waits until the TAN search page has loaded its
+        ' TAN_NO field, which can only happen after the user moves on from the message above.
+        While frmWeb.WebBrowser1.ReadyState <> WebBrowserReadyState.Complete AndAlso frmWeb.WebBrowser1.Document.GetElementById("TAN_NO").Name.ToString = ""
 
             Application.DoEvents()
         End While
@@ -393,9 +397,9 @@ Partial Public Class frmNonSalaryNonResidence
             strBSR = sprChallan_Sheet1.Cells(i, 11).Text
             strChallanNo = sprChallan_Sheet1.Cells(i, 12).Text
             strErrHead = sprChallan_Sheet1.Cells(i, 13).Text
-            ' There is no error handler here, so every row up to NonEmptyRowCount needs a date in
-            ' column 14. The date is compared as ddMMyyyy, so 07/05/2025 becomes "07052025".
-            strChallanDate = CDate(sprChallan_Sheet1.Cells(i, 14).Text).ToString("ddMMyyyy")
+            ' There is no error handler here, so a blank or invalid date in column 14 is passed on
+            ' as an empty string. The date is compared as ddMMyyyy, so 07/05/2025 becomes "07052025".
+            strChallanDate = If(IsDate(sprChallan_Sheet1.Cells(i, 14).Text), CDate(sprChallan_Sheet1.Cells(i, 14).Text).ToString("ddMMyyyy"), "")
             strFileType = sprChallan_Sheet1.Cells(i, 2).Text
             If Microsoft.VisualBasic.Left(strBSR, 1) = "C" Then
                 If cboReturnType.Text = "Original" Then
