@@ -170,13 +170,17 @@ Partial Public Class frmNonSalaryNonResidence
                 Exit Sub
             End If
 
-            ' A missing AIN only shows the message and bumps intErrCounter. Unlike the other
-            ' checks it does not exit, so generation still goes ahead.
+            ' A missing AIN shows the message and bumps intErrCounter. The counter is checked
+            ' after this block, so generation stops there.
             If (cboDeductorType.Text = "Central Government" Or cboDeductorType.Text = "State Government") And (Trim(txtAIN.Text) = "") Then
                 MsgBox("In Case of Central or State Government Deductor AIN Code of PAO/TO/CDDO is required. Please give the AIN", MsgBoxStyle.Information)
                 Call ShowDeductorInfo()
                 txtAIN.Focus()
                 intErrCounter += 1
+            End If
+
+            If intErrCounter > 0 Then
+                Exit Sub
             End If
 
         End If
@@ -295,7 +299,9 @@ Partial Public Class frmNonSalaryNonResidence
                     Dim ofd As New OpenFileDialog()
                     ofd.Filter = "TDS Consolidated Files (*.tds)| *.tds"
                     ofd.FilterIndex = 1
-                    ofd.ShowDialog()
+                    If ofd.ShowDialog() <> DialogResult.OK Then
+                        Exit Sub
+                    End If
 
                     Dim strTDSConsolidateFolder1 As String = strSharedFolderPath & "\TDS Consolidate File"
                     Call Directory.CreateDirectory(strTDSConsolidateFolder1)
@@ -313,7 +319,9 @@ Partial Public Class frmNonSalaryNonResidence
                 Dim ofd As New OpenFileDialog()
                 ofd.Filter = "TDS Consolidated Files (*.tds)| *.tds"
                 ofd.FilterIndex = 1
-                ofd.ShowDialog()
+                If ofd.ShowDialog() <> DialogResult.OK Then
+                    Exit Sub
+                End If
 
                 Dim strTDSConsolidateFolder1 As String = strSharedFolderPath & "\TDS Consolidate File"
                 Call Directory.CreateDirectory(strTDSConsolidateFolder1)
@@ -342,9 +350,10 @@ Partial Public Class frmNonSalaryNonResidence
         ofd.ShowDialog()
         strCINFileName = ofd.FileName
         strCINFilePath = strCINFileName
-        ' From here on, errors are skipped. A failed copy does not stop the folder and certificate
-        ' steps that follow.
-        On Error Resume Next
+        If strCINFilePath = "" Then Exit Sub
+        ' From here on, errors go to err_Handler, which shows the message. A failed copy stops the
+        ' folder and certificate steps that follow.
+        On Error GoTo err_Handler
 
         Dim strFvuFolderPath As String
         Dim fso
@@ -352,10 +361,9 @@ Partial Public Class frmNonSalaryNonResidence
         ' Doubled backslashes in the target path are collapsed before copying.
         fso.CopyFile(strCINFilePath, Replace(strCopyChallanPath, "\\", "\"))
 
-        ' Keeps all but the last 20 characters of the chosen path and uses that as the folder.
-        ' CopyNSDLCertificate appends the certificate name directly, so the kept part must end
-        ' with a separator.
-        strFvuFolderPath = Strings.Left(strCINFilePath, Len(strCINFilePath) - 20)
+        ' Uses the folder of the chosen file. CopyNSDLCertificate appends the certificate name
+        ' directly, so the folder must end with a separator.
+        strFvuFolderPath = System.IO.Path.GetDirectoryName(strCINFilePath) & "\"
 
         Call CopyNSDLCertificate(strFvuFolderPath)
 
