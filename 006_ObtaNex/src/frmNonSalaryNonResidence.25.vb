@@ -58,9 +58,11 @@ Partial Public Class frmNonSalaryNonResidence
             strInFilePath = strFile
             strErrorDirPath = Mid(strFile, 1, Len(strFile) - Len(strFileNotWithPath))
             strOutFilePath = Mid(strFile, 1, Len(strFile) - Len(strFileNotWithPath))
-            strOutDirPath = Mid(strFile, 1, Len(strFile) - Len(Strings.Left(gsText, 3) & strFormNo) - 4)
+            strOutDirPath = Mid(strFile, 1, InStrRev(strFile, "\"))
             str27APath = strOutDirPath
-            strCopyChallanPath = Replace(strOutFilePath, Strings.Left(gsText, 3) & strFormNo & ".txt", "")
+            strCopyChallanPath = strOutDirPath
+            On Error GoTo L1
+            FileClose(2)
             FileOpen(2, strText, OpenMode.Output)
             On Error Resume Next
             My.Computer.FileSystem.DeleteFile(strOutDirPath & "e-mudhra.cer")
@@ -68,6 +70,8 @@ Partial Public Class frmNonSalaryNonResidence
             OpenSaveDialog = True
 L0:
             Exit Function
+L1:
+            MsgBox("Error at frmNonSalaryNonResidence : OpenSaveDialog " & vbCrLf & Err.Description, MsgBoxStyle.Information)
             OpenSaveDialog = False
             Resume L0
         End If
@@ -369,6 +373,7 @@ GetNextPAN:
                             End If
                         End If
                     End While
+                    readFile.Close()
                     UpdateDataSet(strSql, rsCheck)
                 End If
 
@@ -378,6 +383,7 @@ GetNextPAN:
                         strInvalidPANList = strInvalidPANList & readFile.ReadLine
                         Application.DoEvents()
                     End While
+                    readFile.Close()
                 End If
                 lblStatus.Text = ""
                 If strInvalidPANList <> "" Then
@@ -391,10 +397,10 @@ GetNextPAN:
                     MsgBox("Invalid PANs are found in your TDS Annexure" + vbNewLine + "Use the PAN Flag Filter to know Invalid PAN Entries", MsgBoxStyle.Critical)
                 End If
 
+                lblStatus.Text = "PAN Verification Completed"
+            Else
+                lblStatus.Text = "PAN Verification Response not Received"
             End If
-            lblStatus.Text = "PAN Verification Completed"
-        Else
-            lblStatus.Text = "PAN Verification Response not Received"
         End If
         Me.Cursor = Cursors.Default
     End Sub
