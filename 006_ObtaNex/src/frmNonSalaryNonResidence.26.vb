@@ -10,6 +10,9 @@ Partial Public Class frmNonSalaryNonResidence
     Private Sub UpdatePANFlag(strInvalidPANList As String)
         Dim strSql As String
         Dim strTableName As String
+        Dim strPANList As String = strInvalidPANList
+        If blnIsMySql = True Then strPANList = strPANList.Replace("\", "\\")
+        strPANList = strPANList.Replace("'", "''")
 
         If blnIsMySql = False Then
             strTableName = "[TDS_NonResidentTDSTransaction_" + lblFY.Text & "]"
@@ -18,19 +21,19 @@ Partial Public Class frmNonSalaryNonResidence
         End If
         CheckNonResidentTDSTable("")
         If cboReturnType.Text = "Original" Then
-            strSql = "Update " + strTableName + " Set PANFlag='Y' Where AssesseeNo =" & Str(lblAssesseeNo.Text) & " And Quarter ='" & cboQuarter.Text & "' And ReturnType = '" & cboReturnType.Text & "' " & " And PAN NOT IN ('PANAPPLIED','PANINVALID','','PANNOTAVBL') " & " And PAN Not IN( '" & strInvalidPANList.Replace("^", "','") & "') " & " "
+            strSql = "Update " + strTableName + " Set PANFlag='Y' Where AssesseeNo =" & Str(lblAssesseeNo.Text) & " And Quarter ='" & cboQuarter.Text & "' And ReturnType = '" & cboReturnType.Text & "' " & " And PAN NOT IN ('PANAPPLIED','PANINVALID','','PANNOTAVBL') " & " And PAN Not IN( '" & strPANList.Replace("^", "','") & "') " & " "
 
         Else
-            strSql = "Update " + strTableName + " Set PANFlag='Y' Where AssesseeNo =" & Str(lblAssesseeNo.Text) & " And Quarter ='" & cboQuarter.Text & "' And ReturnType = '" & cboReturnType.Text & "' And UpdationMode IN ('Add','PanUpdate','Update')" & " And PAN NOT IN ('PANAPPLIED','PANINVALID','','PANNOTAVBL') " & " And PAN Not IN('" & strInvalidPANList.Replace("^", "','") & "') " & " "
+            strSql = "Update " + strTableName + " Set PANFlag='Y' Where AssesseeNo =" & Str(lblAssesseeNo.Text) & " And Quarter ='" & cboQuarter.Text & "' And ReturnType = '" & cboReturnType.Text & "' And UpdationMode IN ('Add','PanUpdate','Update')" & " And PAN NOT IN ('PANAPPLIED','PANINVALID','','PANNOTAVBL') " & " And PAN Not IN('" & strPANList.Replace("^", "','") & "') " & " "
         End If
         CheckDatabaseConnection()
         Connect.RunSql(strSql)
 
         If cboReturnType.Text = "Original" Then
-            strSql = "Update " + strTableName + " Set PANFlag='N' Where AssesseeNo =" & Str(lblAssesseeNo.Text) & " And Quarter ='" & cboQuarter.Text & "' And ReturnType = '" & cboReturnType.Text & "' " & " And PAN NOT IN ('PANAPPLIED','PANINVALID','','PANNOTAVBL') " & " And PAN IN( '" & strInvalidPANList.Replace("^", "','") & "') " & " "
+            strSql = "Update " + strTableName + " Set PANFlag='N' Where AssesseeNo =" & Str(lblAssesseeNo.Text) & " And Quarter ='" & cboQuarter.Text & "' And ReturnType = '" & cboReturnType.Text & "' " & " And PAN NOT IN ('PANAPPLIED','PANINVALID','','PANNOTAVBL') " & " And PAN IN( '" & strPANList.Replace("^", "','") & "') " & " "
 
         Else
-            strSql = "Update " + strTableName + " Set PANFlag='N' Where AssesseeNo =" & Str(lblAssesseeNo.Text) & " And Quarter ='" & cboQuarter.Text & "' And ReturnType = '" & cboReturnType.Text & "' And UpdationMode IN ('Add','PanUpdate','Update')" & " And PAN NOT IN ('PANAPPLIED','PANINVALID','','PANNOTAVBL') " & " And PAN IN('" & strInvalidPANList.Replace("^", "','") & "') " & " "
+            strSql = "Update " + strTableName + " Set PANFlag='N' Where AssesseeNo =" & Str(lblAssesseeNo.Text) & " And Quarter ='" & cboQuarter.Text & "' And ReturnType = '" & cboReturnType.Text & "' And UpdationMode IN ('Add','PanUpdate','Update')" & " And PAN NOT IN ('PANAPPLIED','PANINVALID','','PANNOTAVBL') " & " And PAN IN('" & strPANList.Replace("^", "','") & "') " & " "
         End If
         Connect.RunSql(strSql)
     End Sub
