@@ -41,11 +41,14 @@ Partial Public Class frmNonSalaryNonResidence
         Header = "Content-Type: application/x-www-form-urlencoded" & vbCrLf
         ie.Navigate(Url, Flags, PostData, "", Header)
 
+        Err.Clear()
         Do While ie.Busy
+            If Err.Number <> 0 Then Exit Sub
             Application.DoEvents()
         Loop
 
         Do While ie.ReadyState <> SHDocVw.tagREADYSTATE.READYSTATE_COMPLETE
+            If Err.Number <> 0 Then Exit Sub
             Application.DoEvents()
         Loop
 
@@ -53,11 +56,14 @@ Partial Public Class frmNonSalaryNonResidence
         ' be found there.
         ie.Document.Forms("form4").elements("submit").click()
 
+        Err.Clear()
         Do While ie.Busy
+            If Err.Number <> 0 Then Exit Sub
             Application.DoEvents()
         Loop
 
         Do While ie.ReadyState <> SHDocVw.tagREADYSTATE.READYSTATE_COMPLETE
+            If Err.Number <> 0 Then Exit Sub
         Loop
 
         'Enter TAN No
@@ -84,7 +90,7 @@ Partial Public Class frmNonSalaryNonResidence
             If cboReturnType.Text = "Revised" Then
                 If sprChallan_Sheet1.Cells(i, 2).Text <> "" Then
                     If IsDate(sprChallan_Sheet1.Cells(i, 14).Text) Then
-                        Dim DL As DateTime = CDate(sprChallan_Sheet1.Cells(i, 14).Text).ToString("dd/MM/yyyy")
+                        Dim DL As DateTime = CDate(sprChallan_Sheet1.Cells(i, 14).Text)
                         If j = 1 Then D = DDate.AddYears(-1).ToString("dd/MM/yyyy")
                         If DL > DDate Then DDate = DL
                         If D > DL Then D = DL
@@ -93,7 +99,7 @@ Partial Public Class frmNonSalaryNonResidence
                 End If
             Else
                 If IsDate(sprChallan_Sheet1.Cells(i, 14).Text) Then
-                    Dim DL As DateTime = CDate(sprChallan_Sheet1.Cells(i, 14).Text).ToString("dd/MM/yyyy")
+                    Dim DL As DateTime = CDate(sprChallan_Sheet1.Cells(i, 14).Text)
                     If j = 1 Then D = DDate.AddYears(-1).ToString("dd/MM/yyyy")
                     If DL > DDate Then DDate = DL
                     If D > DL Then D = DL
