@@ -251,7 +251,7 @@ Partial Public Class frmNonSalaryNonResidence
                             txtDeductorName.Text = strTANName
                         End If
                     End If
-                Else
+                ElseIf strTANName <> "" Then
                     txtDeductorName.Text = strTANName
                 End If
             End If
@@ -289,13 +289,14 @@ Partial Public Class frmNonSalaryNonResidence
         Me.Cursor = Cursors.Default
     End Sub
     Private Sub GenerateZIPFile()
+        On Error GoTo L1
         Dim strOutputFileName As String
         Dim byteReadCount As Integer
         Dim objFileInfo As FileInfo
         Dim byteBuffer() As Byte
-        Dim objFileStream As FileStream
-        Dim objOutputFileZipStream As FileStream
-        Dim objZipOutputStream As ZipOutputStream
+        Dim objFileStream As FileStream = Nothing
+        Dim objOutputFileZipStream As FileStream = Nothing
+        Dim objZipOutputStream As ZipOutputStream = Nothing
         Dim objZipEntry As ZipEntry
 
         Dim str27APDFFileName As String
@@ -349,6 +350,13 @@ Partial Public Class frmNonSalaryNonResidence
             Call FVUErrorValidation()
             timFVUZip.Enabled = False
         End If
+L0:     On Error Resume Next
+        If objZipOutputStream IsNot Nothing Then objZipOutputStream.Close()
+        If objOutputFileZipStream IsNot Nothing Then objOutputFileZipStream.Close()
+        If objFileStream IsNot Nothing Then objFileStream.Close()
+        Exit Sub
+L1:     MsgBox("frmNonSalaryNonResidence - GenerateZIPFile :" & vbCrLf & Err.Description)
+        Resume L0
     End Sub
     Private Sub chkDeducteeListWithHiddenDeductee_CheckedChanged(sender As Object, e As EventArgs) Handles chkDeducteeListWithHiddenDeductee.CheckedChanged
         Call LoadDeducteeMaster()
