@@ -21,9 +21,8 @@ Partial Public Class frmNonSalaryNonResidence
         ReDim s(100)
         Dim i As Int16
 
-        ' VB Replace changes every "fvu" in the whole path, not just the extension, and is
-        ' case-sensitive by default, so ".FVU" is left alone.
-        strTDSFilePath = Replace(strOutFilePath, "fvu", "txt")
+        ' Only the extension of the output file is changed to ".txt".
+        strTDSFilePath = Path.ChangeExtension(strOutFilePath, "txt")
         If strTDSFilePath <> "" And sprErrorFile_Sheet1.NonEmptyRowCount > 0 Then
             objFileStream = File.OpenText(strTDSFilePath)
             Do While objFileStream.EndOfStream = False
@@ -86,6 +85,7 @@ Partial Public Class frmNonSalaryNonResidence
                     End If
                 End If
             Loop
+            objFileStream.Close()
         End If
 
     End Sub
@@ -100,9 +100,10 @@ Partial Public Class frmNonSalaryNonResidence
             For k = 0 To sprTransDetails_Sheet1.NonEmptyRowCount - 1
                 If sprTransDetails_Sheet1.Cells(k, 52).Text = "Y" Then
                     sprTransDetails_Sheet1.Cells(k, 52).Text = ""
+                    sprTransDetails_Sheet1.Rows(k).BackColor = If(Val(sprTransDetails_Sheet1.Cells(k, 19).Text) = 0, Color.White, Color.PaleGreen)
                 End If
             Next
-            ' Back colours are not reset here, so earlier pink rows stay pink.
+            ' Back colours of flagged rows are reset here, so corrected rows lose their pink.
             checkFVUError()
         Else
             ShowMessage("Error not found.")
