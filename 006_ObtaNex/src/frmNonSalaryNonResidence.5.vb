@@ -119,6 +119,7 @@ Partial Public Class frmNonSalaryNonResidence
                                     If CheckPan(sprEntry_Sheet1.Cells(3, 5).Text.Trim.ToUpper) = False Then
                                         sprEntry_Sheet1.Cells(3, 5).BackColor = lblPartialMAtch.BackColor
                                     Else
+                                        If sprEntry_Sheet1.Cells(1, 3).Text.StartsWith("C") Then sprEntry_Sheet1.Cells(1, 3).Text = ""
                                         ' The existence check runs only when the box is ticked.
                                         ' Without it, an ID that passes the format check keeps its
                                         ' colour and its "N" flag.
@@ -127,6 +128,7 @@ Partial Public Class frmNonSalaryNonResidence
                                                 sprEntry_Sheet1.Cells(3, 5).BackColor = lblPartialMAtch.BackColor
                                             Else
                                                 sprEntry_Sheet1.Cells(3, 7).Text = "Y"
+                                                sprEntry_Sheet1.Cells(1, 3).Text = ""
                                                 sprEntry_Sheet1.Cells(3, 5).BackColor = lblMatch.BackColor
                                             End If
                                         End If
@@ -174,9 +176,14 @@ Partial Public Class frmNonSalaryNonResidence
                             End If
                     End Select
                 Else
-                    ' The chosen ID has no row in the master. The tax ID and status fields are
+                    ' The chosen ID has no row in the master. The tax ID, contact and status fields are
                     ' cleared, the higher-rate reason is set, and the type code falls back to "2".
                     sprEntry_Sheet1.Cells(3, 5).Text = ""
+                    sprEntry_Sheet1.Cells(4, 5).Text = ""
+                    sprEntry_Sheet1.Cells(5, 5).Text = ""
+                    sprEntry_Sheet1.Cells(6, 5).Text = ""
+                    sprEntry_Sheet1.Cells(7, 5).Text = ""
+                    sprEntry_Sheet1.Cells(3, 7).Text = ""
                     sprEntry_Sheet1.Cells(3, 5).BackColor = lblPartialMAtch.BackColor
                     sprEntry_Sheet1.Cells(1, 3).Text = "C - In case of deduction of tax at higher rate due to non-availability of PAN"
                     sprEntry_Sheet1.Cells(5, 7).Text = "" 'Residential status
@@ -246,8 +253,8 @@ Partial Public Class frmNonSalaryNonResidence
                 GetTDSTCSRate(lblFY.Text, Strings.Left(sprEntry_Sheet1.Cells(1, 9).Text, 3), sprEntry_Sheet1.Cells(3, 5).Text.Trim, Strings.Left(sprEntry_Sheet1.Cells(1, 3).Text, 1), sprEntry_Sheet1.Cells(2, 3).Text.Trim, Val(sprEntry_Sheet1.Cells(5, 1).Value), dblTDSPer, "", False, sprEntry_Sheet1.Cells(5, 7).Text, sprEntry_Sheet1.Cells(6, 7).Text, blnEC, blnSC, dblSCRate, "27Q", sprEntry_Sheet1.Cells(3, 1).Text.Trim, sprEntry_Sheet1.Cells(0, 1).Text)
             End If
 
-            ' In a revised return with Cells(2, 3) starting "C", the rate already entered is kept.
-            If cboReturnType.Text = "Revised" And sprEntry_Sheet1.Cells(2, 3).Text.StartsWith("C") Then
+            ' In a revised return with a higher-rate "C" reason, the rate already entered is kept.
+            If cboReturnType.Text = "Revised" And sprEntry_Sheet1.Cells(1, 3).Text.StartsWith("C") Then
             Else
                 sprEntry_Sheet1.Cells(7, 1).Text = Math.Round(dblTDSPer, 4)
             End If
