@@ -221,7 +221,7 @@ Partial Public Class frmNonSalaryNonResidence
                         ' base minus surcharge. The cess takes up all of the rounding difference.
                         sprEntry_Sheet1.Cells(5, 3).Value = (Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)) - ((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)) - dblActualTDS)
                     Else
-                        sprEntry_Sheet1.Cells(5, 3).Value = (Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)) - (dblActualTDS - (dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)))
+                        sprEntry_Sheet1.Cells(5, 3).Value = (Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)) + (dblActualTDS - (dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)))
                     End If
                 End If
             Else
@@ -239,7 +239,7 @@ Partial Public Class frmNonSalaryNonResidence
 
                         sprEntry_Sheet1.Cells(5, 3).Value = (Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)) - ((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)) - dblActualTDS)
                     Else
-                        sprEntry_Sheet1.Cells(5, 3).Value = (Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)) - (dblActualTDS - (dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)))
+                        sprEntry_Sheet1.Cells(5, 3).Value = (Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)) + (dblActualTDS - (dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)))
                     End If
                 End If
             End If
@@ -264,10 +264,10 @@ Partial Public Class frmNonSalaryNonResidence
                             sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(((dblActualTDS / 109.2) * 100), 0)
                             dblTaxAmountToDeduct = Math.Round(((dblActualTDS / 109.2) * 100), 0)
                             sprEntry_Sheet1.Cells(4, 3).Value = Math.Round((dblTaxAmountToDeduct * 0.05), 0)
-                            ' The surcharge is kept to two decimals here, while row 4 shows it
-                            ' rounded to whole rupees. The balancing test below works from this
-                            ' two-decimal value, not from the number on screen.
-                            dblSurchargeAmountToDeduct = Math.Round((dblTaxAmountToDeduct * 0.05), 2)
+                            ' The surcharge is kept in whole rupees here, as row 4 shows it. The
+                            ' balancing test below works from this same value as the number on
+                            ' screen.
+                            dblSurchargeAmountToDeduct = Math.Round((dblTaxAmountToDeduct * 0.05), 0)
                             If (dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0) = dblActualTDS) Then
                                 sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)
                             Else
@@ -275,7 +275,7 @@ Partial Public Class frmNonSalaryNonResidence
 
                                     sprEntry_Sheet1.Cells(5, 3).Value = (Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)) - ((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)) - dblActualTDS)
                                 Else
-                                    sprEntry_Sheet1.Cells(5, 3).Value = (Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)) - (dblActualTDS - (dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)))
+                                    sprEntry_Sheet1.Cells(5, 3).Value = (Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)) + (dblActualTDS - (dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)))
                                 End If
                             End If
                         Else
@@ -285,7 +285,7 @@ Partial Public Class frmNonSalaryNonResidence
                             sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(((dblActualTDS / 108.15) * 100), 0)
                             dblTaxAmountToDeduct = Math.Round(((dblActualTDS / 108.15) * 100), 0)
                             sprEntry_Sheet1.Cells(4, 3).Value = Math.Round((dblTaxAmountToDeduct * 0.05), 0)
-                            dblSurchargeAmountToDeduct = Math.Round((dblTaxAmountToDeduct * 0.05), 2)
+                            dblSurchargeAmountToDeduct = Math.Round((dblTaxAmountToDeduct * 0.05), 0)
                             If (dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0) = dblActualTDS) Then
                                 sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)
                             Else
@@ -293,7 +293,7 @@ Partial Public Class frmNonSalaryNonResidence
 
                                     sprEntry_Sheet1.Cells(5, 3).Value = (Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)) - ((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)) - dblActualTDS)
                                 Else
-                                    sprEntry_Sheet1.Cells(5, 3).Value = (Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)) - (dblActualTDS - (dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)))
+                                    sprEntry_Sheet1.Cells(5, 3).Value = (Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)) + (dblActualTDS - (dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)))
                                 End If
                             End If
                         End If
@@ -305,7 +305,7 @@ Partial Public Class frmNonSalaryNonResidence
                             sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(((dblActualTDS / 106.08) * 100), 0)
                             dblTaxAmountToDeduct = Math.Round(((dblActualTDS / 106.08) * 100), 0)
                             sprEntry_Sheet1.Cells(4, 3).Value = Math.Round((dblTaxAmountToDeduct * 0.02), 0)
-                            dblSurchargeAmountToDeduct = Math.Round((dblTaxAmountToDeduct * 0.02), 2)
+                            dblSurchargeAmountToDeduct = Math.Round((dblTaxAmountToDeduct * 0.02), 0)
                             If (dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0) = dblActualTDS) Then
                                 sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)
                             Else
@@ -313,7 +313,7 @@ Partial Public Class frmNonSalaryNonResidence
 
                                     sprEntry_Sheet1.Cells(5, 3).Value = (Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)) - ((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)) - dblActualTDS)
                                 Else
-                                    sprEntry_Sheet1.Cells(5, 3).Value = (Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)) - (dblActualTDS - (dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)))
+                                    sprEntry_Sheet1.Cells(5, 3).Value = (Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)) + (dblActualTDS - (dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)))
                                 End If
                             End If
                         Else
@@ -323,7 +323,7 @@ Partial Public Class frmNonSalaryNonResidence
                             sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(((dblActualTDS / 105.06) * 100), 0)
                             dblTaxAmountToDeduct = Math.Round(((dblActualTDS / 105.06) * 100), 0)
                             sprEntry_Sheet1.Cells(4, 3).Value = Math.Round((dblTaxAmountToDeduct * 0.02), 0)
-                            dblSurchargeAmountToDeduct = Math.Round((dblTaxAmountToDeduct * 0.02), 2)
+                            dblSurchargeAmountToDeduct = Math.Round((dblTaxAmountToDeduct * 0.02), 0)
                             If (dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0) = dblActualTDS) Then
                                 sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)
                             Else
@@ -331,7 +331,7 @@ Partial Public Class frmNonSalaryNonResidence
 
                                     sprEntry_Sheet1.Cells(5, 3).Value = (Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)) - ((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)) - dblActualTDS)
                                 Else
-                                    sprEntry_Sheet1.Cells(5, 3).Value = (Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)) - (dblActualTDS - (dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)))
+                                    sprEntry_Sheet1.Cells(5, 3).Value = (Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)) + (dblActualTDS - (dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)))
                                 End If
                             End If
                         End If
@@ -343,7 +343,7 @@ Partial Public Class frmNonSalaryNonResidence
                             sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(((dblActualTDS / 114.4) * 100), 0)
                             dblTaxAmountToDeduct = Math.Round(((dblActualTDS / 114.4) * 100), 0)
                             sprEntry_Sheet1.Cells(4, 3).Value = Math.Round((dblTaxAmountToDeduct * 0.1), 0)
-                            dblSurchargeAmountToDeduct = Math.Round((dblTaxAmountToDeduct * 0.1), 2)
+                            dblSurchargeAmountToDeduct = Math.Round((dblTaxAmountToDeduct * 0.1), 0)
                             If (dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0) = dblActualTDS) Then
                                 sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)
                             Else
@@ -351,7 +351,7 @@ Partial Public Class frmNonSalaryNonResidence
 
                                     sprEntry_Sheet1.Cells(5, 3).Value = (Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)) - ((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)) - dblActualTDS)
                                 Else
-                                    sprEntry_Sheet1.Cells(5, 3).Value = (Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)) - (dblActualTDS - (dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)))
+                                    sprEntry_Sheet1.Cells(5, 3).Value = (Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)) + (dblActualTDS - (dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)))
                                 End If
                             End If
                         Else
@@ -361,7 +361,7 @@ Partial Public Class frmNonSalaryNonResidence
                             sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(((dblActualTDS / 113.3) * 100), 0)
                             dblTaxAmountToDeduct = Math.Round(((dblActualTDS / 113.3) * 100), 0)
                             sprEntry_Sheet1.Cells(4, 3).Value = Math.Round((dblTaxAmountToDeduct * 0.1), 0)
-                            dblSurchargeAmountToDeduct = Math.Round((dblTaxAmountToDeduct * 0.1), 2)
+                            dblSurchargeAmountToDeduct = Math.Round((dblTaxAmountToDeduct * 0.1), 0)
                             If (dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0) = dblActualTDS) Then
                                 sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)
                             Else
@@ -369,7 +369,7 @@ Partial Public Class frmNonSalaryNonResidence
 
                                     sprEntry_Sheet1.Cells(5, 3).Value = (Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)) - ((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)) - dblActualTDS)
                                 Else
-                                    sprEntry_Sheet1.Cells(5, 3).Value = (Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)) - (dblActualTDS - (dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)))
+                                    sprEntry_Sheet1.Cells(5, 3).Value = (Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)) + (dblActualTDS - (dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)))
                                 End If
                             End If
                         End If
@@ -381,7 +381,7 @@ Partial Public Class frmNonSalaryNonResidence
                             sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(((dblActualTDS / 116.48) * 100), 0)
                             dblTaxAmountToDeduct = Math.Round(((dblActualTDS / 116.48) * 100), 0)
                             sprEntry_Sheet1.Cells(4, 3).Value = Math.Round((dblTaxAmountToDeduct * 0.12), 0)
-                            dblSurchargeAmountToDeduct = Math.Round((dblTaxAmountToDeduct * 0.12), 2)
+                            dblSurchargeAmountToDeduct = Math.Round((dblTaxAmountToDeduct * 0.12), 0)
                             If (dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0) = dblActualTDS) Then
                                 sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)
                             Else
@@ -389,7 +389,7 @@ Partial Public Class frmNonSalaryNonResidence
 
                                     sprEntry_Sheet1.Cells(5, 3).Value = (Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)) - ((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)) - dblActualTDS)
                                 Else
-                                    sprEntry_Sheet1.Cells(5, 3).Value = (Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)) - (dblActualTDS - (dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)))
+                                    sprEntry_Sheet1.Cells(5, 3).Value = (Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)) + (dblActualTDS - (dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)))
                                 End If
                             End If
                         Else
@@ -399,7 +399,7 @@ Partial Public Class frmNonSalaryNonResidence
                             sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(((dblActualTDS / 115.36) * 100), 0)
                             dblTaxAmountToDeduct = Math.Round(((dblActualTDS / 115.36) * 100), 0)
                             sprEntry_Sheet1.Cells(4, 3).Value = Math.Round((dblTaxAmountToDeduct * 0.12), 0)
-                            dblSurchargeAmountToDeduct = Math.Round((dblTaxAmountToDeduct * 0.12), 2)
+                            dblSurchargeAmountToDeduct = Math.Round((dblTaxAmountToDeduct * 0.12), 0)
                             If (dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0) = dblActualTDS) Then
                                 sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)
                             Else
@@ -407,7 +407,7 @@ Partial Public Class frmNonSalaryNonResidence
 
                                     sprEntry_Sheet1.Cells(5, 3).Value = (Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)) - ((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)) - dblActualTDS)
                                 Else
-                                    sprEntry_Sheet1.Cells(5, 3).Value = (Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)) - (dblActualTDS - (dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)))
+                                    sprEntry_Sheet1.Cells(5, 3).Value = (Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)) + (dblActualTDS - (dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)))
                                 End If
                             End If
                         End If
@@ -419,7 +419,7 @@ Partial Public Class frmNonSalaryNonResidence
                             sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(((dblActualTDS / 119.6) * 100), 0)
                             dblTaxAmountToDeduct = Math.Round(((dblActualTDS / 119.6) * 100), 0)
                             sprEntry_Sheet1.Cells(4, 3).Value = Math.Round((dblTaxAmountToDeduct * 0.15), 0)
-                            dblSurchargeAmountToDeduct = Math.Round((dblTaxAmountToDeduct * 0.15), 2)
+                            dblSurchargeAmountToDeduct = Math.Round((dblTaxAmountToDeduct * 0.15), 0)
                             If (dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0) = dblActualTDS) Then
                                 sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)
                             Else
@@ -427,7 +427,7 @@ Partial Public Class frmNonSalaryNonResidence
 
                                     sprEntry_Sheet1.Cells(5, 3).Value = (Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)) - ((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)) - dblActualTDS)
                                 Else
-                                    sprEntry_Sheet1.Cells(5, 3).Value = (Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)) - (dblActualTDS - (dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)))
+                                    sprEntry_Sheet1.Cells(5, 3).Value = (Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)) + (dblActualTDS - (dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.04), 0)))
                                 End If
                             End If
                         Else
@@ -437,7 +437,7 @@ Partial Public Class frmNonSalaryNonResidence
                             sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(((dblActualTDS / 118.45) * 100), 0)
                             dblTaxAmountToDeduct = Math.Round(((dblActualTDS / 118.45) * 100), 0)
                             sprEntry_Sheet1.Cells(4, 3).Value = Math.Round((dblTaxAmountToDeduct * 0.15), 0)
-                            dblSurchargeAmountToDeduct = Math.Round((dblTaxAmountToDeduct * 0.15), 2)
+                            dblSurchargeAmountToDeduct = Math.Round((dblTaxAmountToDeduct * 0.15), 0)
                             If (dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0) = dblActualTDS) Then
                                 sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)
                             Else
@@ -445,7 +445,7 @@ Partial Public Class frmNonSalaryNonResidence
 
                                     sprEntry_Sheet1.Cells(5, 3).Value = (Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)) - ((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)) - dblActualTDS)
                                 Else
-                                    sprEntry_Sheet1.Cells(5, 3).Value = (Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)) - (dblActualTDS - (dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)))
+                                    sprEntry_Sheet1.Cells(5, 3).Value = (Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)) + (dblActualTDS - (dblTaxAmountToDeduct + dblSurchargeAmountToDeduct + Math.Round(((dblTaxAmountToDeduct + dblSurchargeAmountToDeduct) * 0.03), 0)))
                                 End If
                             End If
                         End If
