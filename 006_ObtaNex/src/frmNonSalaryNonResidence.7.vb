@@ -340,6 +340,9 @@ err_Handler:
                           "[AmtSec194NF20L3Crore] [float] NULL," &
                           "[AmtSec194NFT3Crore] [float] NULL," &
                           "[TaxOptOut115BAC] [nvarchar](5) NULL," &
+                          "[AmtSec194N] [float] NULL," &
+                          "[AmtSec194NF20L] [float] NULL," &
+                          "[AmtSec194NF1Crore] [float] NULL," &
                           "CONSTRAINT [PK_" & strTableName & "] PRIMARY KEY CLUSTERED (" &
                           "[ID] ASC " &
                           " )WITH (PAD_INDEX  = OFF, STATISTICS_NORECOMPUTE  = OFF, IGNORE_DUP_KEY = OFF, ALLOW_ROW_LOCKS  = ON, ALLOW_PAGE_LOCKS  = ON) ON [PRIMARY]" &
@@ -369,7 +372,7 @@ err_Handler:
                 RunSqlResumeNext(strQuery)
                 ' Added together: all four or none. MySQL uses nvarchar(500) where SQL Server uses
                 ' nvarchar(max).
-                strQuery = "Alter Table " & strTableName & " Add COLUMN EmailID nvarchar(500) NULL,ContactNo nvarchar(500) NULL,Address nvarchar(500) NULL,TIN nvarchar(500) NULL"
+                strQuery = "Alter Table " & strTableName & " Add COLUMN (EmailID nvarchar(500) NULL,ContactNo nvarchar(500) NULL,Address nvarchar(500) NULL,TIN nvarchar(500) NULL)"
                 RunSqlResumeNext(strQuery)
 
                 strQuery = "Alter Table " & strTableName & " Add COLUMN AmtSec194N Double NULL"
