@@ -11,7 +11,9 @@ Partial Public Class frmNonSalaryNonResidence
     Private Sub LoadDeductorInfo()
         Dim sqlCmdString  As String
         Dim objDataReader As SqlClient.SqlDataReader
+        Dim OpenReader As System.Data.IDataReader = Nothing
 
+        On Error GoTo ErrPart
         Call CheckDatabaseConnection()
         Call CheckTDSComputationDeductorInfoTable()
 
@@ -21,6 +23,7 @@ Partial Public Class frmNonSalaryNonResidence
 
 
             objDataReader = Connect.GetReader(sqlCmdString)
+            OpenReader = objDataReader
 
             If objDataReader.Read Then
                 txtPAN.Text = IIf(IsDBNull(objDataReader.Item("PAN")) = True, "", objDataReader.Item("PAN"))
@@ -96,6 +99,7 @@ Partial Public Class frmNonSalaryNonResidence
         Else
             Dim mySQLReader As MySql.Data.MySqlClient.MySqlDataReader
             mySQLReader = Connect.GetReaderMysql(sqlCmdString)
+            OpenReader = mySQLReader
 
             If mySQLReader.Read Then
                 txtPAN.Text = IIf(IsDBNull(mySQLReader.Item("PAN")) = True, "", mySQLReader.Item("PAN"))
@@ -186,6 +190,7 @@ L0:
         Exit Sub
 ErrPart:
         MsgBox("Error at frmNonSalaryNonResidence : LoadDeductorInfo " & vbCrLf & Err.Description, MsgBoxStyle.Information)
+        If OpenReader IsNot Nothing AndAlso Not OpenReader.IsClosed Then OpenReader.Close()
         Resume L0
 
     End Sub
