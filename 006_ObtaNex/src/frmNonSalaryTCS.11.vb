@@ -20,6 +20,7 @@ Partial Public Class frmNonSalaryTCS
         Dim sSQL As String
         Dim sTableName As String
         Dim sFields As String
+        Dim rdrOpen As System.Data.IDataReader = Nothing
         On Error GoTo Err1
         DataGateway.CheckDatabaseConnection()
         CheckTDSNonSalaryTCSTransactionTable("")
@@ -45,6 +46,7 @@ Partial Public Class frmNonSalaryTCS
 
             Dim rsTds As SqlClient.SqlDataReader
             rsTds = Connect.GetReader(sSQL)
+            rdrOpen = rsTds
             If rsTds.Read = True Then
                 ' The updation mode is only taken from the row for revised returns. Other return
                 ' types keep the combo's current value.
@@ -104,6 +106,7 @@ Partial Public Class frmNonSalaryTCS
         Else
             Dim rsTds As MySql.Data.MySqlClient.MySqlDataReader
             rsTds = Connect.GetReaderMysql(sSQL)
+            rdrOpen = rsTds
             If rsTds.Read = True Then
                 ' Same rule as the SQL Server branch: the mode is only loaded for revised returns.
                 If Me.cboReturnType.Text = "Revised" Then
@@ -158,6 +161,7 @@ Exit1:
         Exit Sub
 ' Shows the error and exits through Exit1, so the caller carries on with a partly filled grid.
 Err1:
+        If rdrOpen IsNot Nothing AndAlso Not rdrOpen.IsClosed Then rdrOpen.Close()
         MsgBox("Error at frmNonSalaryTCS : ShowTransaction " & vbNewLine & Err.Description, MsgBoxStyle.Information)
         Resume Exit1
     End Sub
@@ -230,6 +234,7 @@ Err1:
         Me.sprEntry_Sheet1.Cells(2, 5).Text = ""
         Me.sprEntry_Sheet1.Cells(3, 5).Text = ""
         Me.sprEntry_Sheet1.Cells(4, 5).Text = ""
+        Me.sprEntry_Sheet1.Cells(6, 5).Text = ""
         ' "All" is not a real branch, so the cell is left blank. Any other selection is prefilled.
         If Me.cboBranch.Text = "All" Then
             Me.sprEntry_Sheet1.Cells(5, 5).Text = ""
