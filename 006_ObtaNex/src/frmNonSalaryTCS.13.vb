@@ -14,6 +14,7 @@ Partial Public Class frmNonSalaryTCS
         Dim strSQL As String
         Dim strChkPAN As String = ""
         Dim strPrevPAN As String = ""
+        Dim drOpen As System.Data.IDataReader = Nothing
 
         Call DataGateway.CheckDatabaseConnection()
 
@@ -52,6 +53,7 @@ Partial Public Class frmNonSalaryTCS
 
         If blnIsMySql = False Then
             Dim dtr As SqlClient.SqlDataReader = GetReader(strPAN)
+            drOpen = dtr
             Do While dtr.Read = True
                 strChkPAN = dtr.Item("PAN")
                 '---Add New PAN to Deductee Master----
@@ -115,6 +117,7 @@ Partial Public Class frmNonSalaryTCS
             dtr.Close()
         Else
             Dim dtr As MySqlClient.MySqlDataReader = GetReaderMysql(strPAN)
+            drOpen = dtr
             Do While dtr.Read = True
                 strChkPAN = dtr.Item("PAN")
                 '---Add New PAN to Deductee Master----
@@ -194,6 +197,7 @@ Partial Public Class frmNonSalaryTCS
                 & " Select Distinct DeducteeName From TDS_DeducteeDetails Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And FormNo='27EQ' And ISNULL(PAN,'') IN('','PANAPPLIED','PANNOTAVBL','PANINVALID')" _
                 & " ) And ISNULL(PAN,'') IN('','PANAPPLIED','PANNOTAVBL','PANINVALID') Order By DeducteeName "
             Dim dtr As SqlClient.SqlDataReader = GetReader(strPAN)
+            drOpen = dtr
             Do While dtr.Read = True
                 strName = IIf(IsDBNull(dtr.Item("DeducteeName")), "", dtr.Item("DeducteeName"))
 
@@ -233,6 +237,7 @@ Partial Public Class frmNonSalaryTCS
                 & " Select Distinct DeducteeName From TDS_DeducteeDetails Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And FormNo='27EQ' And IFNULL(PAN,'') IN('','PANAPPLIED','PANNOTAVBL','PANINVALID')" _
                 & " ) And IFNULL(PAN,'') IN('','PANAPPLIED','PANNOTAVBL','PANINVALID') Order By DeducteeName "
             Dim dtr As MySqlClient.MySqlDataReader = GetReaderMysql(strPAN)
+            drOpen = dtr
             Do While dtr.Read = True
                 strName = IIf(IsDBNull(dtr.Item("DeducteeName")), "", dtr.Item("DeducteeName"))
                 If strName <> strChkName Then
@@ -275,7 +280,7 @@ Partial Public Class frmNonSalaryTCS
             strSQL = "Update " & strTablename & "   Set " & strTablename & ".DeducteeName=" & strMasterTable & ".DeducteeName  From " & strMasterTable _
                 & " Where   isnull(" & strTablename & ".PAN,'')=isnull(" & strMasterTable & ".PAN,'') And " & strTablename & ".AssesseeNo = " & strMasterTable & ".AssesseeNo And " & strTablename & ".AssesseeNo =" & Val(lblAssesseeNo.Text) & " And " & strMasterTable & ".AssesseeNo =" & Val(lblAssesseeNo.Text) & " And ISNULL(" & strTablename & ".PAN,'') Not IN ('','PANAPPLIED','PANNOTAVBL','PANINVALID') And ISNULL(" & strMasterTable & ".PAN,'') Not IN ('','PANAPPLIED','PANNOTAVBL','PANINVALID') And isnull(" & strTablename & ".DeducteeName,'') <> isnull(" & strMasterTable & ".DeducteeName,'') And TDS_DeducteeDetails.FormNo='27EQ' "
         Else
-            strSQL = "Update " & strTablename & "   Set " & strTablename & ".DeducteeName=" & strMasterTable & ".DeducteeName  From " & strMasterTable _
+            strSQL = "Update " & strTablename & ", " & strMasterTable & "   Set " & strTablename & ".DeducteeName=" & strMasterTable & ".DeducteeName " _
                 & " Where   ifnull(" & strTablename & ".PAN,'')=ifnull(" & strMasterTable & ".PAN,'') And " & strTablename & ".AssesseeNo = " & strMasterTable & ".AssesseeNo And " & strTablename & ".AssesseeNo =" & Val(lblAssesseeNo.Text) & " And " & strMasterTable & ".AssesseeNo =" & Val(lblAssesseeNo.Text) & " And IfNULL(" & strTablename & ".PAN,'') Not IN ('','PANAPPLIED','PANNOTAVBL','PANINVALID') And IfNULL(" & strMasterTable & ".PAN,'') Not IN ('','PANAPPLIED','PANNOTAVBL','PANINVALID') And ifnull(" & strTablename & ".DeducteeName,'') <> ifnull(" & strMasterTable & ".DeducteeName,'') And TDS_DeducteeDetails.FormNo='27EQ' "
         End If
         Call RunSQL(strSQL)
@@ -284,6 +289,7 @@ Partial Public Class frmNonSalaryTCS
 Exit_Handler:
         Exit Sub
 Err_Handler:
+        If drOpen IsNot Nothing AndAlso Not drOpen.IsClosed Then drOpen.Close()
         MsgBox("Error at frmNonSalaryTCS : AddDeducteeToDeducteeMaster " & vbNewLine & Err.Description, MsgBoxStyle.Information)
         Resume Exit_Handler
     End Sub
