@@ -53,10 +53,10 @@ Partial Public Class frmNonSalaryTCS
         Else
             If cboQuarter.Text = "All" Then
                 strQuery = "Select Distinct TagedChallanID From " & strTransTable & " Where AssesseeNo =" & lblAssesseeNo.Text & "" _
-               & "   And ReturnType = '" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "'"
+               & "   And ReturnType = '" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text.Replace("'", "''") & "'"
             Else
                 strQuery = "Select Distinct TagedChallanID From " & strTransTable & " Where AssesseeNo =" & lblAssesseeNo.Text & "" _
-               & "  And Quarter ='" & cboQuarter.Text & "' And ReturnType = '" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "'"
+               & "  And Quarter ='" & cboQuarter.Text & "' And ReturnType = '" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text.Replace("'", "''") & "'"
             End If
         End If
         DataGateway.CheckDatabaseConnection()
@@ -197,7 +197,7 @@ Partial Public Class frmNonSalaryTCS
             'Checking if any other challan has been added only for BalanceTransfer
             If strChallanIDs <> "" Then
                 strQuery = "Select * From " & strChallanTableName & "  Where AssesseeNo =" & lblAssesseeNo.Text & "" _
-                               & " And FY = '" & lblFY.Text & "'  And Quarter ='" & cboQuarter.Text & "'" _
+                               & " And FY = '" & lblFY.Text & "'" & If(cboQuarter.Text = "All", "", "  And Quarter ='" & cboQuarter.Text & "'") _
                                & " And ReturnType ='" & cboReturnType.Text & "'" _
                                & " And FormType ='27EQ'" _
                                & " And ChallanID NOT IN(" & strChallanIDs & ")"
@@ -324,6 +324,8 @@ Partial Public Class frmNonSalaryTCS
                               & " And FY = '" & lblFY.Text & "'" _
                             & "  And Quarter ='" & cboQuarter.Text & "' And ReturnType ='" & cboReturnType.Text & "' And FormType='27EQ'"
             End If
+            sprChallan_Sheet1.RowCount = 0
+            sprChallan_Sheet1.RowCount = 20
             i = 0
             If blnIsMySql = False Then
                 Dim rsTemp As SqlDataReader = GetReader(strQuery)
