@@ -321,8 +321,8 @@ ErrorHandler:
         txtTDSTotal.Text = ""
 
         For intI = 0 To arrFilteredInRows.Length - 1
-            txtAmtPaidTotal.Text = Val(txtAmtPaidTotal.Text) + Val(sprTransDetails_Sheet1.Cells(arrFilteredInRows(intI), 9).Value)
-            txtTDSTotal.Text = Val(txtTDSTotal.Text) + Val(sprTransDetails_Sheet1.Cells(arrFilteredInRows(intI), 13).Value)
+            txtAmtPaidTotal.Text = Val(txtAmtPaidTotal.Text) + Val(sprTransDetails_Sheet1.Cells(arrFilteredInRows(intI), 10).Value)
+            txtTDSTotal.Text = Val(txtTDSTotal.Text) + Val(sprTransDetails_Sheet1.Cells(arrFilteredInRows(intI), 14).Value)
         Next
 
 ExitHandler:
