@@ -61,10 +61,10 @@ Partial Public Class frmNonSalaryTCS
 
         If MsgBox("This will clear Challan Details and TDS Transaction for the Selected Criterion from the Database." & vbNewLine & _
                   "Do you want to continue?", vbInformation + vbYesNo, "TaxPro Forms") = vbNo Then
-            Exit Sub
+            GoTo Exit_btnProcess_Text_File_Click
         End If
 
-        If od.FileName.EndsWith(".tds") = True Then
+        If strFullFilePath.EndsWith(".tds") = True Then
             strTypeOfFile = "Consolidate"
         Else
             strTypeOfFile = "Text"
@@ -104,7 +104,7 @@ Partial Public Class frmNonSalaryTCS
                     Case "FH"
                         If arrLine(3) = "C" Then
                             MsgBox("Not Original Return FVU File. Please select Original Return FVU file .", vbInformation)
-                            Exit Sub
+                            GoTo Exit_btnProcess_Text_File_Click
                         End If
                         If Me.cboReturnType.Text = "Revised" And arrLine(4) <> "" Then
                             MsgBox("This is the Consolidated TDS File of Date " & Microsoft.VisualBasic.Left(arrLine(4), 2) & "-" & Microsoft.VisualBasic.Mid(arrLine(4), 3, 2) & "-" & Microsoft.VisualBasic.Right(arrLine(4), 4) & vbNewLine & _
@@ -114,21 +114,21 @@ Partial Public Class frmNonSalaryTCS
                     Case "BH"
                         If arrLine(12) <> frmAssesseeIndex.txtTAN.Text.Trim Then
                             MsgBox("TAN Present in File is not matching with the TAN given in Master Index. File will not be imported.", vbInformation)
-                            Exit Sub
+                            GoTo Exit_btnProcess_Text_File_Click
                         End If
 
                         If arrLine(4) <> "27EQ" Then
                             MsgBox("Not 27EQ File. Could not load the File.", vbInformation)
-                            Exit Sub
+                            GoTo Exit_btnProcess_Text_File_Click
                         End If
                         If arrLine(15) < "201415" Then
                             MsgBox("This file is of FY before 2013-14 and this is New Form. Please select proper Financial Year from Main Index and then open the Form", vbInformation)
-                            Exit Sub
+                            GoTo Exit_btnProcess_Text_File_Click
                         End If
                         If Me.cboReturnType.Text = "Revised" Then
                             If arrLine(7) = "" Then
                                 MsgBox("File selected is not a consolidated file. Consolidated file can be request from the NSDL website with your TAN login option.", vbInformation)
-                                Exit Sub
+                                GoTo Exit_btnProcess_Text_File_Click
                             End If
 
                             Dim strReceiptNo As String
@@ -139,13 +139,13 @@ Partial Public Class frmNonSalaryTCS
                                           " If your previously submitted return is Accepted partially of completely then it is mandatory to use the latest consolidate file" & vbNewLine & _
                                           " Otherwiese if your receipt no is not matching with last accepted receipt non of any batch(C1 to C9)then it may be rejected" & vbNewLine & _
                                           " Do you want to continue", vbYesNo + vbCritical) = vbNo Then
-                                    Exit Sub
+                                    GoTo Exit_btnProcess_Text_File_Click
                                 End If
                             End If
                         End If
                         If Not (Microsoft.VisualBasic.Left(arrLine(16), 4) Like "####" And Microsoft.VisualBasic.Right(arrLine(16), 2) Like "##") Then
                             MsgBox("Financial Year present in File is not valid. File will not be imported.", vbInformation)
-                            Exit Sub
+                            GoTo Exit_btnProcess_Text_File_Click
                         End If
                         Me.lblFY.Text = Microsoft.VisualBasic.Left(arrLine(16), 4) & "-20" & Microsoft.VisualBasic.Right(arrLine(16), 2)
                         ReadBatchHeader(arrLine)
@@ -176,7 +176,9 @@ Partial Public Class frmNonSalaryTCS
                     Case "CD"
                         If blnError = False Then
                             lnChallanRecordNo = lnChallanRecordNo + 1
+                            Dim intChallanRows As Integer = adc.Rows.Count
                             ReadChallanDetails(arrLine, adc)
+                            If adc.Rows.Count = intChallanRows Then GoTo Exit_btnProcess_Text_File_Click
                             UpdateDataSet(strSQLQueryUpdate, adc)
 
                             Dim cmd As SqlClient.SqlDataReader
@@ -242,6 +244,7 @@ Partial Public Class frmNonSalaryTCS
         Me.strConsolidateFilePath27EQ = strFilePath
 
 Exit_btnProcess_Text_File_Click:
+        If Not fr Is Nothing Then fr.Close()
         Exit Sub
 Err_Handler:
         MsgBox("frmNonSalaryTCS - btnImportTextFile" & vbNewLine & _
