@@ -280,7 +280,7 @@ Partial Public Class frmNonSalaryTCS
                 drNewRow("PANFlag") = FVUFields(40) 'PAN Available(Flag)
                 drNewRow("PANCounter") = Val(FVUFields(41)) 'PAN Available(Counter)
             Else
-                If FVUFields(30) = "N" And Val(FVUFields(30)) > 0 Then
+                If FVUFields(30) = "N" And Val(FVUFields(31)) > 0 Then
                     On Error Resume Next
                     'For error record
                     drNewRow("PANFlag") = FVUFields(30) 'PAN Available(Flag)
