@@ -117,10 +117,10 @@ Partial Public Class frmNonSalaryTCS
                     For inti As Integer = 0 To .NonEmptyRowCount - 1
                         If (.IsAnyCellInRowSelected(inti)) Then
                             ' Section and major head come from the first selected row in grid
-                            ' order. This check runs before the column 19 test, so that row may be
-                            ' one that is not totalled. Column 20 equal to "1" selects
+                            ' order whose column 19 is zero, so a row that already has a challan
+                            ' is passed over. Column 20 equal to "1" selects
                             ' 020-Company, and any other text selects 021-NonCompany.
-                            If strSection = "" Then
+                            If strSection = "" AndAlso Val(.Cells(inti, 19).Value) = 0 Then
                                 strSection = .Cells(inti, 6).Text '' Section
                                 If .Cells(inti, 20).Text = "1" Then
                                     strMajorHead = "020-Company"
@@ -129,18 +129,18 @@ Partial Public Class frmNonSalaryTCS
                                 End If
                             End If
 
-                            ' IDs are collected for every selected row, not only the rows totalled
-                            ' below, and all of them are tagged with the new challan. Val turns a
-                            ' non-numeric ID cell into 0.
-                            If strTransID = "" Then
-                                strTransID = Val(.Cells(inti, 0).Text).ToString()
-                            Else
-                                strTransID = strTransID & ", " & Val(.Cells(inti, 0).Text).ToString()
-                            End If
                             ' Only rows whose column 19 is zero add their TDS, surcharge, cess and
                             ' interest. Rows with a non-zero column 19 were only warned about
                             ' earlier.
                             If Val(.Cells(inti, 19).Value) = 0 Then
+                                ' IDs are collected only for the rows totalled here, and those are
+                                ' tagged with the new challan. Val turns a non-numeric ID cell
+                                ' into 0.
+                                If strTransID = "" Then
+                                    strTransID = Val(.Cells(inti, 0).Text).ToString()
+                                Else
+                                    strTransID = strTransID & ", " & Val(.Cells(inti, 0).Text).ToString()
+                                End If
                                 dblAmount = 0
 
                                 dblTDS = dblTDS + Val(.Cells(inti, 11).Value)
@@ -167,7 +167,7 @@ Partial Public Class frmNonSalaryTCS
                 Else
                     For inti As Integer = 0 To filtered.Length - 1
                         If (.IsAnyCellInRowSelected(filtered(inti))) Then
-                            If strSection = "" Then
+                            If strSection = "" AndAlso Val(.Cells(filtered(inti), 19).Value) = 0 Then
                                 strSection = .Cells(filtered(inti), 6).Text '' Section
                                 If .Cells(filtered(inti), 20).Text = "1" Then
                                     strMajorHead = "020-Company"
@@ -176,12 +176,12 @@ Partial Public Class frmNonSalaryTCS
                                 End If
                             End If
 
-                            If strTransID = "" Then
-                                strTransID = Val(.Cells(filtered(inti), 0).Text).ToString()
-                            Else
-                                strTransID = strTransID & ", " & Val(.Cells(filtered(inti), 0).Text).ToString()
-                            End If
                             If Val(.Cells(filtered(inti), 19).Value) = 0 Then
+                                If strTransID = "" Then
+                                    strTransID = Val(.Cells(filtered(inti), 0).Text).ToString()
+                                Else
+                                    strTransID = strTransID & ", " & Val(.Cells(filtered(inti), 0).Text).ToString()
+                                End If
                                 dblAmount = 0
 
                                 dblTDS = dblTDS + Val(.Cells(filtered(inti), 11).Value)
@@ -344,10 +344,15 @@ LineError:
     ''' <summary>
     ''' Needs no selection. Every row, or every filtered-in row when a filter is active, whose
     ''' column 19 is zero goes into one challan. Quarter and return type are taken from the combos
-    ''' as they stand.
+    ''' and must both be chosen.
     ''' </summary>
     Private Sub PrepareChallanForAllRecordToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PrepareChallanForAllRecordToolStripMenuItem.Click
         On Error GoTo LineError
+
+        If cboQuarter.SelectedIndex = -1 Or cboReturnType.SelectedIndex = -1 Then
+            MsgBox("First Select the Quarter and ReturnType for which you want to Prepare the Challan", MsgBoxStyle.Information)
+            Exit Sub
+        End If
 
         If cboSection.Text = "All" Or cboSection.SelectedIndex = -1 Then
             If MsgBox("You have not selected the section for which you want to prepare the challan. Make sure that all the transaction you have selected are of same section and also make sure that deductee type must be same either company or non company" & vbCrLf & "Do you want to continue with All and Multiple Section? (If Yes Selected then Section will be Taken of First Transaction in Challan)", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = vbNo Then Exit Sub
@@ -458,10 +463,11 @@ LineError:
                     Dim strSectionNo As String = ""
                     Dim strTDSPaymentDate As String = ""
                     Dim dblAddTDS As Double = 0
+                    Dim dblAddInterest As Double = 0
                     strSectionNo = sprTransDetails_Sheet1.Cells(i, 4).Text
-                    GalreRen_TDS.CalculateTDSInterestForProfessional(0, 0, 0, 0, "", "", strSectionNo, lblFY.Text, dblAmount, strChallanPrepareDate, strFromDate, dblAddTDS, cboState.Text, True, blnCompanyDeductor, True, "")
+                    GalreRen_TDS.CalculateTDSInterestForProfessional(0, 0, 0, dblAddInterest, "", "", strSectionNo, lblFY.Text, dblAmount, strChallanPrepareDate, strFromDate, dblAddTDS, cboState.Text, True, blnCompanyDeductor, True, "")
 
-                    dblInterestA = dblInterestA + dblAddTDS
+                    dblInterestA = dblInterestA + dblAddInterest
 
                 End If
             Next
@@ -495,10 +501,11 @@ LineError:
                     Dim strSectionNo As String = ""
                     Dim strTDSPaymentDate As String = ""
                     Dim dblAddTDS As Double = 0
+                    Dim dblAddInterest As Double = 0
                     strSectionNo = sprTransDetails_Sheet1.Cells(filtered(i), 4).Text
-                    GalreRen_TDS.CalculateTDSInterestForProfessional(0, 0, 0, 0, "", "", strSectionNo, lblFY.Text, dblAmount, strChallanPrepareDate, strFromDate, dblAddTDS, cboState.Text, True, blnCompanyDeductor, True, "")
+                    GalreRen_TDS.CalculateTDSInterestForProfessional(0, 0, 0, dblAddInterest, "", "", strSectionNo, lblFY.Text, dblAmount, strChallanPrepareDate, strFromDate, dblAddTDS, cboState.Text, True, blnCompanyDeductor, True, "")
 
-                    dblInterestA = dblInterestA + dblAddTDS
+                    dblInterestA = dblInterestA + dblAddInterest
 
                 End If
             Next
