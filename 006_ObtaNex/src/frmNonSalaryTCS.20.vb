@@ -12,6 +12,10 @@ Partial Public Class frmNonSalaryTCS
         ' With Resume Next, a failed step is skipped and the preview still opens, showing only the
         ' fields that were set.
         On Error Resume Next
+        If Report.ReportToView IsNot Nothing Then
+            Report.ReportToView.Close()
+            Report.ReportToView.Dispose()
+        End If
         Report.ReportToView = Nothing
         Report.ReportToView = New ReportDocument
         Report.ReportToView.Load(Application.StartupPath & "\Reports\Challan281.rpt")
@@ -261,9 +265,9 @@ Partial Public Class frmNonSalaryTCS
 
         MsgBox("Save the challan file in the same folder where you will save the text file of the e-TDS Return", MsgBoxStyle.Information)
 
-        ' This polls until the TAN_NO field has a name, which shows that the search form is
-        ' present before its values are set.
-        While frmWeb.WebBrowser1.Document.GetElementById("TAN_NO").Name.ToString = ""
+        ' While the page is still loading, this polls until the TAN_NO field has a name, which
+        ' shows that the search form is present before its values are set.
+        While frmWeb.WebBrowser1.ReadyState <> WebBrowserReadyState.Complete AndAlso frmWeb.WebBrowser1.Document.GetElementById("TAN_NO").Name.ToString = ""
             Application.DoEvents()
         End While
 
@@ -413,13 +417,13 @@ err_Handler:
             strBankID = sprChallan_Sheet1.Cells(intRow, 11).Text
             strChallanNo = sprChallan_Sheet1.Cells(intRow, 12).Text
             strTAN = sprChallan_Sheet1.Cells(intRow, 13).Text
-            ' A non-date in column 14 makes CDate throw. The handler then shows the error, the
-            ' remaining rows are skipped, and blnSuccessful stays False.
-            strChallanDt = CDate(sprChallan_Sheet1.Cells(intRow, 14).Text).ToString("ddMMyyyy")
             strTransType = sprChallan_Sheet1.Cells(intRow, 2).Text
 
 
             If Microsoft.VisualBasic.Left(strBankID, 1) = "C" Then
+                ' A non-date in column 14 makes CDate throw. The handler then shows the error, the
+                ' remaining rows are skipped, and blnSuccessful stays False.
+                strChallanDt = CDate(sprChallan_Sheet1.Cells(intRow, 14).Text).ToString("ddMMyyyy")
 
                 If cboReturnType.Text = "Original" Then
                     blnRecordFound = CheckChallan(frmAssesseeIndex.txtTAN.Text, strCINPath, strChallanNo, strChallanDt, strTAN, dblDepositedAmt)
