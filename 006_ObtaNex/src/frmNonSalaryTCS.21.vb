@@ -193,6 +193,7 @@ L1:
                 ShowDeductorInfo()
                 txtAIN.Focus()
                 lngRecordCount = lngRecordCount + 1
+                Exit Sub
             End If
 
         End If
@@ -345,6 +346,7 @@ L1:
                     strCopyFilePath = strCopyFilePath & "\" & frmAssesseeIndex.txtTAN.Text & "_" & Microsoft.VisualBasic.Left(lblFY.Text, 4) & Microsoft.VisualBasic.Right(lblFY.Text, 2) & "_27EQ_" & cboQuarter.Text & ".tds"
 
                     File.Copy(fDialog.FileName, strCopyFilePath)
+                    strConsolidateFilePath27EQ = strCopyFilePath
 
                 End If
             Else
@@ -402,8 +404,9 @@ L1:
         ' The name was cleared before the dialog, so Cancel leaves both fields empty.
         strCINFileName = cdlg1.FileName
         strCINFilePath = strCINFileName
+        If strCINFilePath = "" Then Exit Sub
         'copy e-Mudhra certificate in the Challan file path from current folder
-        On Error Resume Next
+        On Error GoTo L1
         Dim strChallanOutFilePath As String
         Dim objFSO
         objFSO = CreateObject("Scripting.FileSystemObject")
@@ -411,7 +414,7 @@ L1:
         objFSO.CopyFile(strCINFilePath, Replace(strCopyChallanPath, "\\", "\"))
         ' CopyNSDLCertificate appends the certificate file name straight onto this value, so the
         ' result has to end with a path separator.
-        strChallanOutFilePath = Microsoft.VisualBasic.Left(strCINFilePath, Len(strCINFilePath) - 20)
+        strChallanOutFilePath = System.IO.Path.GetDirectoryName(strCINFilePath) & "\"
         CopyNSDLCertificate(strChallanOutFilePath)
 
 
