@@ -37,9 +37,9 @@ Partial Public Class frmNonSalaryTCS
             ' With a TAN present, its characters 3 to 5 form the prefix.
             strDeductorAbb = UCase(Mid(frmAssesseeIndex.txtTAN.Text, 3, 3))
         End If
-        ' From here on errors are skipped instead of going to L1, so once the dialog is confirmed
-        ' the function returns True.
-        On Error Resume Next
+        ' Errors up to opening the output file still go to L1, so the function returns True only
+        ' once the dialog is confirmed and the file is open.
+        On Error GoTo L1
         Dim sf As New SaveFileDialog
         sf.Filter = "Text Files (*.txt)|*.txt"
         sf.FilterIndex = 1
@@ -60,9 +60,9 @@ Partial Public Class frmNonSalaryTCS
         strInFilePath = strOppFilepath
         strErrorDirPath = Mid(strOppFilepath, 1, Len(strOppFilepath) - Len(strDestPath))
         strOutFilePath = Mid(strOppFilepath, 1, Len(strOppFilepath) - Len(strDestPath))
-        ' This strips the default file name plus four characters for ".txt". For example,
-        ' "D:\Returns\ABC27EQ.txt" minus 7 + 4 characters gives "D:\Returns\".
-        strOutDirPath = Mid(strOppFilepath, 1, Len(strOppFilepath) - Len(Strings.Left(strDeductorAbb, 3) & strFormNo) - 4)
+        ' This strips the chosen file name with its extension. For example,
+        ' "D:\Returns\ABC27EQ.txt" minus "ABC27EQ.txt" gives "D:\Returns\".
+        strOutDirPath = Mid(strOppFilepath, 1, Len(strOppFilepath) - Len(Path.GetFileName(strOppFilepath)))
         str27APath = strOutDirPath
         strCopyChallanPath = Replace(strOutFilePath, Strings.Left(strDeductorAbb, 3) & strFormNo & ".txt", "")
         ' File number 2 is left open when the function returns, and Output mode truncates any
@@ -76,6 +76,7 @@ Partial Public Class frmNonSalaryTCS
 L0:
         Exit Function
 L1:
+        MsgBox("frmNonSalaryTCS - OpenSaveDialog :" & vbCrLf & Err.Description)
         OpenSaveDialog = False
         Resume L0
     End Function
