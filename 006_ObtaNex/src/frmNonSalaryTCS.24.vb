@@ -155,6 +155,7 @@ Partial Public Class frmNonSalaryTCS
 
                         End If
                     Loop
+                    PANList.Close()
                     UpdateDataSet(strQuery, dtDeducteeDetails)
                 End If
 
@@ -164,6 +165,7 @@ Partial Public Class frmNonSalaryTCS
                         strInvalidPANList = strInvalidPANList + dsPAN.ReadLine
                         Application.DoEvents()
                     Loop
+                    dsPAN.Close()
                 End If
 
                 lblStatus.Text = ""
@@ -178,16 +180,19 @@ Partial Public Class frmNonSalaryTCS
                     MsgBox("Invalid PANs are found in your TDS Annexure" & vbCrLf & "Use the PAN Flag Filter to know Invalid PAN Entries", MsgBoxStyle.Critical)
                 End If
 
+                lblStatus.Text = "PAN Verification Completed"
+            Else
+                lblStatus.Text = "PAN Verification Response not Received"
             End If
 
-            lblStatus.Text = "PAN Verification Completed"
-        Else
-            lblStatus.Text = "PAN Verification Response not Received"
         End If
 L0:
         Me.Cursor = Cursors.Default
         Exit Sub
 L1:
+        FileClose(3)
+        If dr IsNot Nothing Then dr.Close()
+        If drMysql IsNot Nothing Then drMysql.Close()
         MsgBox("frmNonSalaryTCS - btnVerifyPAN_Click :" & vbCrLf & Err.Description)
         Resume L0
     End Sub
