@@ -194,9 +194,9 @@ ErrPart:
 
 
   Private Sub DownLoadCINFileIE()
-    ' Under On Error Resume Next, a failed step, such as a page element that cannot be found, is
-    ' skipped and the remaining fields are still attempted.
-    On Error Resume Next
+    ' A failed step, such as a page element that cannot be found, stops the download and
+    ' reports the error.
+    On Error GoTo ErrPart
 
     Dim objIE As SHDocVw.InternetExplorer = New SHDocVw.InternetExplorer
     Dim strURL As String
@@ -256,13 +256,12 @@ ErrPart:
         ' For a Revised return, only challan rows with text in column 2 are considered.
         If sprChallan_Sheet1.Cells(intRow, 2).Text <> "" Then
           If IsDate(sprChallan_Sheet1.Cells(intRow, 14).Text) = True Then
-            ' The cell is parsed, reformatted as dd/MM/yyyy, and converted back to Date under
-            ' the current culture.
-            Dim dtTempDate As Date = CDate(sprChallan_Sheet1.Cells(intRow, 14).Text).ToString("dd/MM/yyyy")
+            ' The cell is parsed to a Date under the current culture.
+            Dim dtTempDate As Date = CDate(sprChallan_Sheet1.Cells(intRow, 14).Text)
             If intCount = 1 Then
               ' The first dated challan in a Revised return replaces the 1 April default with
               ' one year before today. Later dates can only widen the range.
-              dtFromDate = dtToDate.AddYears(-1).ToString("dd/MM/yyyy")
+              dtFromDate = dtToDate.AddYears(-1)
             End If
 
             If dtTempDate > dtToDate Then
@@ -276,7 +275,7 @@ ErrPart:
         End If
       Else
         If IsDate(sprChallan_Sheet1.Cells(intRow, 14).Text) = True Then
-          Dim dtTempDate As Date = CDate(sprChallan_Sheet1.Cells(intRow, 14).Text).ToString("dd/MM/yyyy")
+          Dim dtTempDate As Date = CDate(sprChallan_Sheet1.Cells(intRow, 14).Text)
           ' The first valid date seeds both bounds, so the range starts at an actual challan
           ' date rather than at the defaults.
           If intCount = 1 Then
