@@ -15,6 +15,9 @@ Partial Public Class frmNonSalaryTCS
         On Error GoTo L1
         Dim ZipFilePath, str27A As String
         Dim i As Integer
+        Dim source_stream As FileStream = Nothing
+        Dim destination_stream As FileStream = Nothing
+        Dim str As ZipOutputStream = Nothing
 
         ' The PDF name uses the TAN, the quarter, and the first four plus last two characters of
         ' lblFY, so a label of form "YYYY-20YY" gives "YYYYYY".
@@ -39,14 +42,13 @@ Partial Public Class frmNonSalaryTCS
         ' "C:\OUT\A.zip". Windows paths ignore case, so it points to the same folder.
         ZipFilePath = strOutFilePath.ToUpper.Replace(".FVU", ".zip")
 
-        ' An existing zip is kept as is. This exit leaves the timer running and skips
-        ' btnF10_Click.
+        ' An existing zip is removed so the archive is rebuilt from the current return file.
         If System.IO.File.Exists(ZipFilePath) = True Then
-            Exit Sub
+            System.IO.File.Delete(ZipFilePath)
         End If
-        Dim source_stream As New FileStream(strOutFilePath, FileMode.Open, FileAccess.Read)
-        Dim destination_stream As New FileStream(ZipFilePath, FileMode.Create, FileAccess.Write)
-        Dim str As New ZipOutputStream(destination_stream)
+        source_stream = New FileStream(strOutFilePath, FileMode.Open, FileAccess.Read)
+        destination_stream = New FileStream(ZipFilePath, FileMode.Create, FileAccess.Write)
+        str = New ZipOutputStream(destination_stream)
         ' The entry holds only the file name, so the archive has no folder paths.
         Dim entry As New ZipEntry(Path.GetFileName(strOutFilePath))
         str.PutNextEntry(entry)
@@ -62,6 +64,10 @@ Partial Public Class frmNonSalaryTCS
         timFVUZip.Enabled = False
         btnF10_Click(Nothing, Nothing)
 L0:
+        On Error Resume Next
+        If str IsNot Nothing Then str.Close()
+        If destination_stream IsNot Nothing Then destination_stream.Close()
+        If source_stream IsNot Nothing Then source_stream.Close()
         Exit Sub
 ' Any error shows the method name and message, then leaves through L0.
 L1:
