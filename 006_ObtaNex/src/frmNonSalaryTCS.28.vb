@@ -133,7 +133,7 @@ L1:
     End Sub
 
     Private Sub DownLoadCINFileFromChrome()
-        On Error Resume Next
+        On Error GoTo L1
         Dim i As Integer
         Dim dtDateFrom As DateTime, dtDateTill As DateTime
         Dim TillDate As DateTime
@@ -161,11 +161,10 @@ L1:
             If cboReturnType.Text = "Revised" Then
                 If sprChallan_Sheet1.Cells(i, 2).Text <> "" Then
                     If IsDate(sprChallan_Sheet1.Cells(i, 14).Text) Then
-                        ' The date is formatted as dd/MM/yyyy and then parsed back under the
-                        ' current culture.
-                        TillDate = CDate(sprChallan_Sheet1.Cells(i, 14).Text).ToString("dd/MM/yyyy")
+                        ' The date is parsed under the current culture and kept as a date.
+                        TillDate = CDate(sprChallan_Sheet1.Cells(i, 14).Text)
                         If Number = 1 Then
-                            dtDateFrom = dtDateTill.AddYears(-1).ToString("dd/MM/yyyy")
+                            dtDateFrom = dtDateTill.AddYears(-1)
                         End If
                         ' dtDateTill starts at today, so only a challan date later than today
                         ' moves it.
@@ -180,9 +179,9 @@ L1:
                 End If
             Else
                 If IsDate(sprChallan_Sheet1.Cells(i, 14).Text) Then
-                    TillDate = CDate(sprChallan_Sheet1.Cells(i, 14).Text).ToString("dd/MM/yyyy")
+                    TillDate = CDate(sprChallan_Sheet1.Cells(i, 14).Text)
                     If Number = 1 Then
-                        dtDateFrom = dtDateTill.AddYears(-1).ToString("dd/MM/yyyy")
+                        dtDateFrom = dtDateTill.AddYears(-1)
                     End If
                     If dtDateTill < TillDate Then
                         dtDateTill = TillDate
@@ -214,6 +213,7 @@ L1:
 L0:
         Exit Sub
 
+L1:
         MsgBox("frmNonSalaryTCS- DownLoadCINFileFromChrome() : " & vbCrLf & Err.Description)
         Resume L0
 
