@@ -97,6 +97,7 @@ Partial Public Class frmNonSalaryTCS
                                     If CheckPan(sprEntry_Sheet1.Cells(4, 5).Text.Trim.ToUpper) = False Then
                                         sprEntry_Sheet1.Cells(4, 5).BackColor = lblPartialMAtch.BackColor
                                     Else
+                                        If sprEntry_Sheet1.Cells(1, 3).Text.StartsWith("C") Then sprEntry_Sheet1.Cells(1, 3).Text = ""
                                         If chkValidatePAN.Checked = True Then
                                             If PANValidation.CheckPANExist(sprEntry_Sheet1.Cells(4, 5).Text.Trim.ToUpper) = False Then
                                                 sprEntry_Sheet1.Cells(4, 5).BackColor = lblPartialMAtch.BackColor
@@ -154,6 +155,7 @@ Partial Public Class frmNonSalaryTCS
                     ' An ID that is not in the party table clears all party fields and falls back
                     ' to code "2" with the missing-PAN reason.
                     sprEntry_Sheet1.Cells(4, 5).Text = ""
+                    sprEntry_Sheet1.Cells(3, 7).Text = ""
                     sprEntry_Sheet1.Cells(4, 5).BackColor = lblPartialMAtch.BackColor
                     If lblFY.Text >= "2017-2018" Then
                         sprEntry_Sheet1.Cells(1, 3).Text = "C - In case of deduction of tax at higher rate due to non-availability of PAN"
@@ -193,9 +195,9 @@ Partial Public Class frmNonSalaryTCS
             If cboReturnType.Text = "Revised" And sprEntry_Sheet1.Cells(1, 3).Text.StartsWith("C") Then
             Else
                 sprEntry_Sheet1.Cells(6, 1).Text = Math.Round(dblCurTDS, 4)
-                If IsDate(sprEntry_Sheet1.Cells(1, 1).Text) = True Then
-                    ' The reduced-rate window is inclusive at both ends. Inside it the rate
-                    ' becomes 75% of the looked-up rate, rounded to 3 places, e.g. 1 -> 0.75 and
+                If IsDate(sprEntry_Sheet1.Cells(1, 1).Text) = True And sprEntry_Sheet1.Cells(5, 7).Text <> "6CO" Then
+                    ' The reduced-rate window is inclusive at both ends. Inside it the rate, except
+                    ' for code "6CO", becomes 75% of the looked-up rate, rounded to 3 places, e.g. 1 -> 0.75 and
                     ' 0.075 -> 0.05625 -> 0.056.
                     If sprEntry_Sheet1.Cells(1, 1).Text >= CDate("14/05/2020") And sprEntry_Sheet1.Cells(1, 1).Text <= CDate("31/03/2021") Then
                         sprEntry_Sheet1.Cells(6, 1).Text = Math.Round(dblCurTDS * 0.75, 3)
