@@ -229,7 +229,7 @@ Err_Renamed:
                     If dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.04, 0) >= dblTax Then
                         sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.04, 0) - (dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.04, 0) - dblTax)
                     Else
-                        sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.04, 0) - (dblTax - (dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.04, 0)))
+                        sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.04, 0) + (dblTax - (dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.04, 0)))
                     End If
                 Else
                     sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.04, 0)
@@ -246,7 +246,7 @@ Err_Renamed:
                     If dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.03, 0) >= dblTax Then
                         sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.03, 0) - (dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.03, 0) - dblTax)
                     Else
-                        sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.03, 0) - (dblTax - (dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.03, 0)))
+                        sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.03, 0) + (dblTax - (dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.03, 0)))
                     End If
                 Else
                     sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.03, 0)
@@ -273,12 +273,12 @@ Err_Renamed:
                             sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTax / 109.2 * 100, 0)
                             dblSTax = Math.Round(dblTax / 109.2 * 100, 0)
                             sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblSTax * 0.05, 0)
-                            dblSC = Math.Round(dblSTax * 0.05, 2)
+                            dblSC = Math.Round(dblSTax * 0.05, 0)
                             If dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.04, 0) <> dblTax Then
                                 If dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.04, 0) >= dblTax Then
                                     sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.04, 0) - (dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.04, 0) - dblTax)
                                 Else
-                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.04, 0) - (dblTax - (dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.04, 0)))
+                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.04, 0) + (dblTax - (dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.04, 0)))
                                 End If
                             Else
                                 sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.04, 0)
@@ -289,12 +289,12 @@ Err_Renamed:
                             sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTax / 108.15 * 100, 0)
                             dblSTax = Math.Round(dblTax / 108.15 * 100, 0)
                             sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblSTax * 0.05, 0)
-                            dblSC = Math.Round(dblSTax * 0.05, 2)
+                            dblSC = Math.Round(dblSTax * 0.05, 0)
                             If dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.03, 0) <> dblTax Then
                                 If dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.03, 0) >= dblTax Then
                                     sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.03, 0) - (dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.03, 0) - dblTax)
                                 Else
-                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.03, 0) - (dblTax - (dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.03, 0)))
+                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.03, 0) + (dblTax - (dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.03, 0)))
                                 End If
                             Else
                                 sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.03, 0)
@@ -307,12 +307,12 @@ Err_Renamed:
                             sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTax / 106.08 * 100, 0)
                             dblSTax = Math.Round(dblTax / 106.08 * 100, 0)
                             sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblSTax * 0.02, 0)
-                            dblSC = Math.Round(dblSTax * 0.02, 2)
+                            dblSC = Math.Round(dblSTax * 0.02, 0)
                             If dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.04, 0) <> dblTax Then
                                 If dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.04, 0) >= dblTax Then
                                     sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.04, 0) - (dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.04, 0) - dblTax)
                                 Else
-                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.04, 0) - (dblTax - (dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.04, 0)))
+                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.04, 0) + (dblTax - (dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.04, 0)))
                                 End If
                             Else
                                 sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.04, 0)
@@ -323,12 +323,12 @@ Err_Renamed:
                             sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTax / 105.06 * 100, 0)
                             dblSTax = Math.Round(dblTax / 105.06 * 100, 0)
                             sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblSTax * 0.02, 0)
-                            dblSC = Math.Round(dblSTax * 0.02, 2)
+                            dblSC = Math.Round(dblSTax * 0.02, 0)
                             If dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.03, 0) <> dblTax Then
                                 If dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.03, 0) >= dblTax Then
                                     sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.03, 0) - (dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.03, 0) - dblTax)
                                 Else
-                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.03, 0) - (dblTax - (dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.03, 0)))
+                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.03, 0) + (dblTax - (dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.03, 0)))
                                 End If
                             Else
                                 sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.03, 0)
@@ -341,12 +341,12 @@ Err_Renamed:
                             sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTax / 114.4 * 100, 0)
                             dblSTax = Math.Round(dblTax / 114.4 * 100, 0)
                             sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblSTax * 0.1, 0)
-                            dblSC = Math.Round(dblSTax * 0.1, 2)
+                            dblSC = Math.Round(dblSTax * 0.1, 0)
                             If dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.04, 0) <> dblTax Then
                                 If dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.04, 0) >= dblTax Then
                                     sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.04, 0) - (dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.04, 0) - dblTax)
                                 Else
-                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.04, 0) - (dblTax - (dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.04, 0)))
+                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.04, 0) + (dblTax - (dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.04, 0)))
                                 End If
                             Else
                                 sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.04, 0)
@@ -357,12 +357,12 @@ Err_Renamed:
                             sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTax / 113.3 * 100, 0)
                             dblSTax = Math.Round(dblTax / 113.3 * 100, 0)
                             sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblSTax * 0.1, 0)
-                            dblSC = Math.Round(dblSTax * 0.1, 2)
+                            dblSC = Math.Round(dblSTax * 0.1, 0)
                             If dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.03, 0) <> dblTax Then
                                 If dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.03, 0) >= dblTax Then
                                     sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.03, 0) - (dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.03, 0) - dblTax)
                                 Else
-                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.03, 0) - (dblTax - (dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.03, 0)))
+                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.03, 0) + (dblTax - (dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.03, 0)))
                                 End If
                             Else
                                 sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.03, 0)
@@ -375,12 +375,12 @@ Err_Renamed:
                             sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTax / 116.48 * 100, 0)
                             dblSTax = Math.Round(dblTax / 116.48 * 100, 0)
                             sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblSTax * 0.12, 0)
-                            dblSC = Math.Round(dblSTax * 0.12, 2)
+                            dblSC = Math.Round(dblSTax * 0.12, 0)
                             If dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.04, 0) <> dblTax Then
                                 If dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.04, 0) >= dblTax Then
                                     sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.04, 0) - (dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.04, 0) - dblTax)
                                 Else
-                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.04, 0) - (dblTax - (dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.04, 0)))
+                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.04, 0) + (dblTax - (dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.04, 0)))
                                 End If
                             Else
                                 sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.04, 0)
@@ -391,12 +391,12 @@ Err_Renamed:
                             sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTax / 115.36 * 100, 0)
                             dblSTax = Math.Round(dblTax / 115.36 * 100, 0)
                             sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblSTax * 0.12, 0)
-                            dblSC = Math.Round(dblSTax * 0.12, 2)
+                            dblSC = Math.Round(dblSTax * 0.12, 0)
                             If dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.03, 0) <> dblTax Then
                                 If dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.03, 0) >= dblTax Then
                                     sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.03, 0) - (dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.03, 0) - dblTax)
                                 Else
-                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.03, 0) - (dblTax - (dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.03, 0)))
+                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.03, 0) + (dblTax - (dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.03, 0)))
                                 End If
                             Else
                                 sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.03, 0)
@@ -409,12 +409,12 @@ Err_Renamed:
                             sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTax / 119.6 * 100, 0)
                             dblSTax = Math.Round(dblTax / 119.6 * 100, 0)
                             sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblSTax * 0.15, 0)
-                            dblSC = Math.Round(dblSTax * 0.15, 2)
+                            dblSC = Math.Round(dblSTax * 0.15, 0)
                             If dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.04, 0) <> dblTax Then
                                 If dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.04, 0) >= dblTax Then
                                     sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.04, 0) - (dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.04, 0) - dblTax)
                                 Else
-                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.04, 0) - (dblTax - (dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.04, 0)))
+                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.04, 0) + (dblTax - (dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.04, 0)))
                                 End If
                             Else
                                 sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.04, 0)
@@ -425,12 +425,12 @@ Err_Renamed:
                             sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTax / 118.45 * 100, 0)
                             dblSTax = Math.Round(dblTax / 118.45 * 100, 0)
                             sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblSTax * 0.15, 0)
-                            dblSC = Math.Round(dblSTax * 0.15, 2)
+                            dblSC = Math.Round(dblSTax * 0.15, 0)
                             If dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.03, 0) <> dblTax Then
                                 If dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.03, 0) >= dblTax Then
                                     sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.03, 0) - (dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.03, 0) - dblTax)
                                 Else
-                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.03, 0) - (dblTax - (dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.03, 0)))
+                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.03, 0) + (dblTax - (dblSTax + dblSC + Math.Round((dblSTax + dblSC) * 0.03, 0)))
                                 End If
                             Else
                                 sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblSTax + dblSC) * 0.03, 0)
