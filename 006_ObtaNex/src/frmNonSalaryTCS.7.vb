@@ -108,7 +108,7 @@ L1:
                             Case "6CO"
 
                             Case Else
-                                If IsDate(sprEntry_Sheet1.Cells(1, 1).Text) = True Then
+                                If IsDate(sprEntry_Sheet1.Cells(1, 1).Text) = True And Not (cboReturnType.Text = "Revised" And sprEntry_Sheet1.Cells(1, 3).Text.StartsWith("C") = True) Then
                                     ' Collections dated 14/05/2020 to 31/03/2021 inclusive get 75%
                                     ' of the looked-up rate. For example, 1 becomes 0.75 and 0.1
                                     ' becomes 0.075, rounded to 4 places.
