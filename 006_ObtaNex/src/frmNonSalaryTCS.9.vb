@@ -35,6 +35,7 @@ Partial Public Class frmNonSalaryTCS
         On Error GoTo L1
 
         Dim strSelect As String
+        Dim OpenReader As System.Data.IDataReader = Nothing
 
         CheckDatabaseConnection()
 
@@ -53,6 +54,7 @@ Partial Public Class frmNonSalaryTCS
             Dim Reader As SqlClient.SqlDataReader
 
             Reader = GetReader(strSelect)
+            OpenReader = Reader
 
 
             If Reader.Read Then
@@ -136,6 +138,7 @@ Partial Public Class frmNonSalaryTCS
 
 
             rsMySQLReader = GetReaderMysql(strSelect)
+            OpenReader = rsMySQLReader
 
             If rsMySQLReader.Read Then
                 On Error GoTo L1
@@ -229,6 +232,7 @@ L0:
         Exit Sub
 L1:
         MsgBox("Error at frmNonSalaryTCS : LoadDeductorInfo " & vbCrLf & Err.Description, MsgBoxStyle.Information)
+        If OpenReader IsNot Nothing AndAlso Not OpenReader.IsClosed Then OpenReader.Close()
         Resume L0
     End Sub
 
