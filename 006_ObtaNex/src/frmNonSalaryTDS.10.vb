@@ -5,15 +5,21 @@ Partial Public Class frmNonSalaryTDS
         'update DeductorInfo
         On Error GoTo ErrPart
         Dim daTDSInfo As New DataTable
+        Dim daOldInfo As New DataTable
+        Dim strOldSQL As String
+        Dim blnDeleted As Boolean = False
         Dim drRow As DataRow
         Dim strSQL As String
         Call CheckDatabaseConnection()
         Call CheckTDSComputationDeductorInfoTable()
         ' Any existing row for this assessee, FY, form, return type and quarter is deleted first,
         ' so only one deductor row is kept per return.
+        strOldSQL = "Select * From TDS_Computation_DeductorInfo  Where AssesseeNo =" & Val(lblAssesseeNo.Text) & " And FY='" & SqlText(lblFY.Text) & "' And Form ='26Q'  " & _
+            " And ReturnType='" & SqlText(cboReturnType.Text) & "' And Quarter ='" & SqlText(cboQuarter.Text) & "'"
+        daOldInfo = GetTable(strOldSQL)
         strSQL = "Delete From TDS_Computation_DeductorInfo  Where AssesseeNo =" & Val(lblAssesseeNo.Text) & " And FY='" & SqlText(lblFY.Text) & "' And Form ='26Q'  " & _
             " And ReturnType='" & SqlText(cboReturnType.Text) & "' And Quarter ='" & SqlText(cboQuarter.Text) & "'"
-        RunSql(strSQL)
+        blnDeleted = RunSql(strSQL)
 
         ' The same filter runs right after the delete, so this returns an empty table whose
         ' columns are the schema used to build the new row.
@@ -84,14 +90,26 @@ Partial Public Class frmNonSalaryTDS
         drRow.Item("PreviousReceiptNo") = txtPreviousReceiptNo.Text
         drRow.Item("ConsolidateHashCode") = txtConsolidateHash.Text
         daTDSInfo.Rows.Add(drRow)
-        UpdateDataSet(strSQL, daTDSInfo)
+        If UpdateDataSet(strSQL, daTDSInfo) = False And blnDeleted = True Then Call RestoreDeductorRows(strOldSQL, daOldInfo)
+        blnDeleted = False
 ExitPart:
         Exit Sub
-' Any failure above only shows its description and leaves the sub. If the delete already ran, it
-' is not undone here.
+' Any failure above shows its description and leaves the sub. If the delete already ran, the
+' rows read before it are written back.
 ErrPart:
         MsgBox("Error at frmNonSalaryTDS : SaveDeductorInfo " & vbCrLf & Err.Description, MsgBoxStyle.Information)
+        If blnDeleted = True Then Call RestoreDeductorRows(strOldSQL, daOldInfo)
         Resume ExitPart
+    End Sub
+    Private Sub RestoreDeductorRows(ByVal strSQL As String, ByVal daOldInfo As DataTable)
+        Try
+            For Each drOld As DataRow In daOldInfo.Rows
+                drOld.SetAdded()
+            Next
+            UpdateDataSet(strSQL, daOldInfo)
+        Catch ex As Exception
+            MsgBox("Error at frmNonSalaryTDS : RestoreDeductorRows " & vbCrLf & ex.Message, MsgBoxStyle.Information)
+        End Try
     End Sub
     Private Sub SaveTransaction()
         On Error GoTo ErrPart
