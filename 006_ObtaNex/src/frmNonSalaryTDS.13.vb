@@ -13,6 +13,9 @@ Partial Public Class frmNonSalaryTDS
         On Error GoTo L37
 
         Dim sql1, sql2 As String
+        ' Quote-safe copies of the branch and section texts used in the queries below
+        Dim cboBranch As New FilterText(EscapeSqlText(Me.cboBranch.Text))
+        Dim cboSection As New FilterText(EscapeSqlText(Me.cboSection.Text))
         If cboReturnType.Text = "Original" Then
             sql1 = "ID,'',DeducteeName,PAN,PaymentDate,DeductionDate,TDSSection,Rate,ManualRate,AmountPaid,TDS,Surcharge,EduCess,TotalTDS,AmtAfterTDS,ReasonForDeduction,CertNo," &
                     "ChallanStatus,TagedChallanID,DeducteeCode,NatureOfPayment,'','','','','','','','','',DeducteeRecNo,PANFlag,'',ReturnSecCode,SurchargeApplicable,Branch,AmtSec194N,AmtSec194NF20L,AmtSec194NF1Crore,AmtSec194N3Crore,AmtSec194NF20L3Crore,AmtSec194NFT3Crore,'' "
@@ -1280,9 +1283,9 @@ Partial Public Class frmNonSalaryTDS
             If Not TaxPro_TDS.blnIsMySql Then
                 If IsDate(mskPeriodFrom.Text) And IsDate(mskPeriodTo.Text) Then
                     sql2 = sql2 & " And Convert(smalldatetime,PaymentDate,103)>= Convert(smalldatetime,'" & mskPeriodFrom.Text & "',103)  And Convert(smalldatetime,PaymentDate,103) <=" & "Convert(smalldatetime,'" & mskPeriodTo.Text & "',103)"
-                Else
-                    sql2 = sql2 & " And str_to_date(PaymentDate,'%d/%m/%YYYY')>= str_to_date('" & mskPeriodFrom.Text & "','%d/%m/%YYYY')  And str_to_date(PaymentDate,'%d/%m/%YYYY') <=" & "str_to_date('" & mskPeriodTo.Text & "','%d/%m/%YYYY')"
                 End If
+            ElseIf IsDate(mskPeriodFrom.Text) And IsDate(mskPeriodTo.Text) Then
+                sql2 = sql2 & " And str_to_date(PaymentDate,'%d/%m/%Y')>= str_to_date('" & mskPeriodFrom.Text & "','%d/%m/%Y')  And str_to_date(PaymentDate,'%d/%m/%Y') <=" & "str_to_date('" & mskPeriodTo.Text & "','%d/%m/%Y')"
             End If
 
 
@@ -1333,5 +1336,19 @@ L37:
         Resume L36
 
     End Sub
+
+    Private Function EscapeSqlText(ByVal strValue As String) As String
+        If strValue Is Nothing Then Return ""
+        If blnIsMySql Then strValue = strValue.Replace("\", "\\")
+        Return strValue.Replace("'", "''")
+    End Function
+
+    Private Class FilterText
+        Public ReadOnly Text As String
+
+        Public Sub New(ByVal strText As String)
+            Text = strText
+        End Sub
+    End Class
 
 End Class
