@@ -15,6 +15,7 @@ Partial Public Class frmNonSalaryTDS
         Dim DeducteeMasterTable As DataTable
         Dim drDeductee As DataRow
         Dim PanNo As String = ""
+        Dim drOpen As System.Data.IDataReader = Nothing
         ' Val returns 0 for non-numeric label text, so the queries then target AssesseeNo 0.
         Dim lAssesseeNo As Long = CLng(Val(lblAssesseeNo.Text))
         Dim sQuarter As String = SqlText(cboQuarter.Text)
@@ -38,6 +39,7 @@ Partial Public Class frmNonSalaryTDS
         End If
         If Not blnIsMySql Then
             Dim drPan As SqlDataReader = GetReader(SqlDedCmdText)
+            drOpen = drPan
             Dim sPAN As String
             While drPan.Read()
                 ' PAN is never NULL here because the query filters out NULL and placeholder
@@ -94,6 +96,7 @@ Partial Public Class frmNonSalaryTDS
             drPan.Close()
         Else
             Dim drPan As MySql.Data.MySqlClient.MySqlDataReader = GetReaderMysql(SqlDedCmdText)
+            drOpen = drPan
             Dim sPAN As String
             While drPan.Read()
                 sPAN = drPan("PAN")
@@ -155,6 +158,7 @@ Partial Public Class frmNonSalaryTDS
             ' by name instead.
             SqlDedCmdText = "Select Distinct DeducteeName,PAN From " & sqlTransactionTableName & " Where AssesseeNo =" & lAssesseeNo & " And Quarter='" & sQuarter & "' And ReturnType='" & sReturnType & "' And DeducteeName NOT IN( " & " Select Distinct DeducteeName From TDS_DeducteeDetails Where AssesseeNo = " & lAssesseeNo & " And FormNo='26Q' And ISNULL(PAN,'') IN('','PANAPPLIED','PANNOTAVBL','PANINVALID') )" & " And ISNULL(PAN,'') IN('','PANAPPLIED','PANNOTAVBL','PANINVALID') Order By DeducteeName "
             Dim drDedName As SqlDataReader = GetReader(SqlDedCmdText)
+            drOpen = drDedName
 
             While drDedName.Read()
                 DeducteeName = IIf(IsDBNull(drDedName("DeducteeName")), "", drDedName("DeducteeName"))
@@ -191,6 +195,7 @@ Partial Public Class frmNonSalaryTDS
         Else
             SqlDedCmdText = "Select Distinct DeducteeName,PAN From " & sqlTransactionTableName & " Where AssesseeNo =" & lAssesseeNo & " And Quarter='" & sQuarter & "' And ReturnType='" & sReturnType & "' And DeducteeName NOT IN( " & " Select Distinct DeducteeName From TDS_DeducteeDetails Where AssesseeNo = " & lAssesseeNo & " And FormNo='26Q' And IFNULL(PAN,'') IN('','PANAPPLIED','PANNOTAVBL','PANINVALID') )" & " And IFNULL(PAN,'') IN('','PANAPPLIED','PANNOTAVBL','PANINVALID') Order By DeducteeName "
             Dim drDedName As MySql.Data.MySqlClient.MySqlDataReader = GetReaderMysql(SqlDedCmdText)
+            drOpen = drDedName
 
             While drDedName.Read()
                 DeducteeName = IIf(IsDBNull(drDedName("DeducteeName")), "", drDedName("DeducteeName"))
@@ -222,7 +227,7 @@ Partial Public Class frmNonSalaryTDS
             End While
             drDedName.Close()
         End If
-        UpdateDataSet(SqlDedCmdText, DeducteeMasterTable)
+        UpdateDataSet(SqlCmdText, DeducteeMasterTable)
         DeducteeMasterTable.AcceptChanges()
 
         sqlSelect = "TDS_DeducteeDetails"
@@ -245,6 +250,7 @@ ExitHandler:
 ErrHandler:
         ' Rows saved before the error stay saved; the user only sees the message and the sub
         ' exits.
+        If drOpen IsNot Nothing AndAlso Not drOpen.IsClosed Then drOpen.Close()
         MsgBox("Error at frmNonSalaryTDS : AddDeducteeToDeducteeMaster " & vbCrLf & Err.Description, MsgBoxStyle.Information)
         Resume ExitHandler
     End Sub
