@@ -337,6 +337,8 @@ Partial Public Class frmNonSalaryTDS
                 sql = "Select * From " & frmTDSComputationTag & " Where AssesseeNo=" & lblAssesseeNo.Text & " And FY = '" & lblFY.Text & "'" & _
                     " And Quarter ='" & cboQuarter.Text & "'And ReturnType ='" & cboReturnType.Text & "' And FormType='26Q'"
             End If
+            sprChallan_Sheet1.RowCount = 0
+            sprChallan_Sheet1.RowCount = 20
             intLoop = 0
             If TaxPro_TDS.blnIsMySql = False Then
                 dtReader = GetReader(sql)
