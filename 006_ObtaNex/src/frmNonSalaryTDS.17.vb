@@ -9,7 +9,7 @@ Partial Public Class frmNonSalaryTDS
         Dim strBatchSQL As String
         Dim strDeducteeSQLSQL As String
         Dim dlgOpen As New OpenFileDialog()
-        Dim strFilePath As IO.StreamReader
+        Dim strFilePath As IO.StreamReader = Nothing
         Dim strFilePathTDS As String
         Dim strFolderPath As String
         strFolderPath = TaxPro_TDS.strSharedFolderPath & "\TDS Consolidate File"
@@ -47,9 +47,9 @@ Partial Public Class frmNonSalaryTDS
             strFilePath = IO.File.OpenText(dlgOpen.FileName)
         End If
         If MsgBox("This will clear Challan Details and TDS Transaction for the Selected Criterion " &
-              "from the Database." & vbNewLine & "Do you want to continue?", vbInformation + vbYesNo, "TaxPro Forms") = vbNo Then Exit Sub
+              "from the Database." & vbNewLine & "Do you want to continue?", vbInformation + vbYesNo, "TaxPro Forms") = vbNo Then GoTo ExitImport
         ' This check is case-sensitive, so a file ending in ".TDS" is read with the text layout.
-        If dlgOpen.FileName.EndsWith(".tds") Then
+        If strFilePathTDS.EndsWith(".tds") Then
             strTypeOfFile = "Consolidate"
         Else
             strTypeOfFile = "Text"
@@ -81,7 +81,7 @@ Partial Public Class frmNonSalaryTDS
                         If FVUFields(3) = "C" Then
                             MsgBox("Not Original Return FVU File. " &
                                    "Please select Original Return FVU file .", vbInformation)
-                            Exit Sub
+                            GoTo ExitImport
                         End If
                         If cboReturnType.Text = "Revised" And Not FVUFields(4) = "" Then
                             ' Field 4 is laid out as ddmmyyyy and is shown as dd-mm-yyyy.
@@ -96,18 +96,18 @@ Partial Public Class frmNonSalaryTDS
                         If Not FVUFields(12) = frmAssesseeIndex.txtTAN.Text.Trim Then
                             MsgBox("TAN Present in File is not matching with the TAN given in Master Index." &
                                " File will not be imported.", MsgBoxStyle.Information)
-                            Exit Sub
+                            GoTo ExitImport
                         End If
                         If Not FVUFields(4) = "26Q" Then
                             MsgBox("Not 26Q File. Could not load the File.", MsgBoxStyle.Information)
-                            Exit Sub
+                            GoTo ExitImport
                         End If
                         ' This is an ordinal comparison of six-digit strings, so "201314" is
                         ' refused and "201415" passes.
                         If FVUFields(15) < "201415" Then
                             MsgBox("This file is of FY before 2013-14 and this is New Form." &
                                    " Please select proper Financial Year from Main Index and then open the Form", MsgBoxStyle.Information)
-                            Exit Sub
+                            GoTo ExitImport
                         End If
                         If cboReturnType.Text = "Revised" Then
                             ' In Revised mode, an empty field 7 means the file is not
@@ -115,7 +115,7 @@ Partial Public Class frmNonSalaryTDS
                             If FVUFields(7) = "" Then
                                 MsgBox("File selected is not a consolidated file. Consolidated file can be request from " &
                                        "the NSDL website with your TAN login option.", MsgBoxStyle.Information)
-                                Exit Sub
+                                GoTo ExitImport
                             Else
                                 Dim LastDocIDReceiptNo As String = FVUFields(8)
                                 ' A receipt number equal to the last saved one is only a warning,
@@ -125,7 +125,7 @@ Partial Public Class frmNonSalaryTDS
                                               " If your previously submitted return is Accepted partially of completely then it is mandatory to use the latest consolidate file" & vbNewLine &
                                               " Otherwiese if your receipt no is not matching with last accepted receipt non of any batch(C1 to C9)then it may be rejected" & vbNewLine &
                                               " Do you want to continue", MsgBoxStyle.Critical + MsgBoxStyle.YesNo) = vbNo Then
-                                        Exit Sub
+                                        GoTo ExitImport
                                     End If
                                 End If
                             End If
@@ -137,7 +137,7 @@ Partial Public Class frmNonSalaryTDS
                         If Not strFileFY Like "####-20##" Then
                             MsgBox("Financial Year present in File is not valid." &
                                " File will not be imported.", MsgBoxStyle.Information)
-                            Exit Sub
+                            GoTo ExitImport
                         End If
                         ' From here the year comes from the file, not from the one chosen earlier.
                         ' Table names and FY filters follow it, but the default consolidated path
@@ -180,7 +180,9 @@ Partial Public Class frmNonSalaryTDS
                     Case "CD"
                         If DoNotImport = False Then
                             lnChallanRecordNo += 1
+                            Dim intChallanRows As Integer = dtChallan.Rows.Count
                             ReadChallanDetails(FVUFields, dtChallan)
+                            If dtChallan.Rows.Count = intChallanRows Then GoTo ExitImport
                             ' Each challan must be saved before the next query, because that query
                             ' reads its ChallanID back. Deductee lines that follow are tagged with
                             ' the challan read most recently, so the file must list each challan
@@ -252,6 +254,7 @@ Partial Public Class frmNonSalaryTDS
         ' picked.
         strConsolidateFilePath26Q = strConsoldatedFilePath
 ExitImport:
+        If strFilePath IsNot Nothing Then strFilePath.Close()
         Exit Sub
 err_Renamed:
         MsgBox("frmNonSalaryTDS - btnImportTextFile" & vbNewLine & Err.Description, MsgBoxStyle.Information)
@@ -410,7 +413,7 @@ err_Renamed:
 
         ' From here on, a short line that lacks the trailing fields skips those assignments and
         ' the row is still added. An error above this point jumps to the message instead, the row
-        ' is not added, and the caller still goes on to save.
+        ' is not added, and the caller stops the import.
         On Error Resume Next
         rwChallan("PendingBalance") = Val(FVUFields(37))
         ' In the consolidated or revised layout, fees and minor head shift one field later (39 and
@@ -418,20 +421,20 @@ err_Renamed:
         ' unset.
         If cboReturnType.Text = "Revised" Or strTypeOfFile = "Consolidate" Then
             rwChallan("Fees") = Val(FVUFields(39))
-            If FVUFields(40) = "200" Then
+            If FVUFields.Length > 40 AndAlso FVUFields(40) = "200" Then
                 rwChallan("MinorHead") = "200 - TDS payable by taxpayer"
-            ElseIf FVUFields(40) = "400" Then
+            ElseIf FVUFields.Length > 40 AndAlso FVUFields(40) = "400" Then
                 rwChallan("MinorHead") = "400 - TDS regular assessment (Raised by I. T, Dept.)"
-            ElseIf FVUFields(40) = "100" Then
+            ElseIf FVUFields.Length > 40 AndAlso FVUFields(40) = "100" Then
                 rwChallan("MinorHead") = "100 - Advance Tax ( 194BP,194RP,194SP)"
             End If
         Else
             rwChallan("Fees") = Val(FVUFields(38))
-            If FVUFields(39) = "200" Then
+            If FVUFields.Length > 39 AndAlso FVUFields(39) = "200" Then
                 rwChallan("MinorHead") = "200 - TDS payable by taxpayer"
-            ElseIf FVUFields(39) = "400" Then
+            ElseIf FVUFields.Length > 39 AndAlso FVUFields(39) = "400" Then
                 rwChallan("MinorHead") = "400 - TDS regular assessment (Raised by I. T, Dept.)"
-            ElseIf FVUFields(39) = "100" Then
+            ElseIf FVUFields.Length > 39 AndAlso FVUFields(39) = "100" Then
                 rwChallan("MinorHead") = "100 - Advance Tax ( 194BP,194RP,194SP)"
             End If
         End If
