@@ -110,13 +110,13 @@ Partial Public Class frmNonSalaryTDS
                 For i = 0 To sprTransDetails_Sheet1.NonEmptyRowCount - 1
                     If sprTransDetails_Sheet1.IsAnyCellInRowSelected(i) Then
 
-                        ' Section and major head come only from the first selected row, whatever
-                        ' its DeducteeNatureID. Later rows are not compared, which is why the
+                        ' Section and major head come only from the first selected row with
+                        ' DeducteeNatureID 0. Later rows are not compared, which is why the
                         ' prompt above asks for one section and one deductee type.
-                        If strTDSSection = "" Then
-                            ' With no row filter, only the first three characters of the section
-                            ' code are kept. The filtered branch keeps the whole cell text. The
-                            ' mapping further down compares against three-character codes.
+                        If strTDSSection = "" AndAlso Val(sprTransDetails_Sheet1.Cells(i, sprTDSNew.enumcolTDS.DeducteeNatureID).Value) = 0 Then
+                            ' Only the first three characters of the section code are kept, here
+                            ' and in the filtered branch. The mapping further down compares
+                            ' against three-character codes.
                             strTDSSection = Strings.Left(sprTransDetails_Sheet1.Cells(i, sprTDSNew.enumcolTDS.TDSSectionCode).Text, 3)
                             If sprTransDetails_Sheet1.Cells(i, sprTDSNew.enumcolTDS.CompanyDeductee).Text = "1" Then
                                 strMajorHead = "020-Company"
@@ -126,15 +126,16 @@ Partial Public Class frmNonSalaryTDS
 
                         End If
 
-                        ' Every selected row goes into the ID list, even rows with a nonzero
-                        ' DeducteeNatureID that add nothing to the totals below. All of them are
-                        ' tagged to the new challan.
-                        If strSelectedTransactionIDs = "" Then
-                            ' Val turns each ID into a number before it goes into the IN list. A
-                            ' blank SrNo becomes 0.
-                            strSelectedTransactionIDs = CStr(Val(sprTransDetails_Sheet1.Cells(i, sprTDSNew.enumcolTDS.SrNo).Text))
-                        Else
-                            strSelectedTransactionIDs = strSelectedTransactionIDs & ", " & CStr(Val(sprTransDetails_Sheet1.Cells(i, sprTDSNew.enumcolTDS.SrNo).Text))
+                        ' Only selected rows with DeducteeNatureID 0 go into the ID list, so rows
+                        ' already linked to a challan keep their existing tag.
+                        If Val(sprTransDetails_Sheet1.Cells(i, sprTDSNew.enumcolTDS.DeducteeNatureID).Value) = 0 Then
+                            If strSelectedTransactionIDs = "" Then
+                                ' Val turns each ID into a number before it goes into the IN list. A
+                                ' blank SrNo becomes 0.
+                                strSelectedTransactionIDs = CStr(Val(sprTransDetails_Sheet1.Cells(i, sprTDSNew.enumcolTDS.SrNo).Text))
+                            Else
+                                strSelectedTransactionIDs = strSelectedTransactionIDs & ", " & CStr(Val(sprTransDetails_Sheet1.Cells(i, sprTDSNew.enumcolTDS.SrNo).Text))
+                            End If
                         End If
 
                         ' Only rows with DeducteeNatureID 0 add tax, surcharge, cess and interest
@@ -171,8 +172,8 @@ Partial Public Class frmNonSalaryTDS
                 For count As Integer = 0 To filteredIn.Length - 1
                     If sprTransDetails_Sheet1.IsAnyCellInRowSelected(filteredIn(count)) Then
 
-                        If strTDSSection = "" Then
-                            strTDSSection = sprTransDetails_Sheet1.Cells(filteredIn(count), sprTDSNew.enumcolTDS.TDSSectionCode).Text
+                        If strTDSSection = "" AndAlso Val(sprTransDetails_Sheet1.Cells(filteredIn(count), sprTDSNew.enumcolTDS.DeducteeNatureID).Value) = 0 Then
+                            strTDSSection = Strings.Left(sprTransDetails_Sheet1.Cells(filteredIn(count), sprTDSNew.enumcolTDS.TDSSectionCode).Text, 3)
                             If sprTransDetails_Sheet1.Cells(filteredIn(count), sprTDSNew.enumcolTDS.CompanyDeductee).Text = "1" Then
                                 strMajorHead = "020-Company"
                             Else
@@ -181,10 +182,12 @@ Partial Public Class frmNonSalaryTDS
 
                         End If
 
-                        If strSelectedTransactionIDs = "" Then
-                            strSelectedTransactionIDs = CStr(Val(sprTransDetails_Sheet1.Cells(filteredIn(count), sprTDSNew.enumcolTDS.SrNo).Text))
-                        Else
-                            strSelectedTransactionIDs = strSelectedTransactionIDs & ", " & CStr(Val(sprTransDetails_Sheet1.Cells(filteredIn(count), sprTDSNew.enumcolTDS.SrNo).Text))
+                        If Val(sprTransDetails_Sheet1.Cells(filteredIn(count), sprTDSNew.enumcolTDS.DeducteeNatureID).Value) = 0 Then
+                            If strSelectedTransactionIDs = "" Then
+                                strSelectedTransactionIDs = CStr(Val(sprTransDetails_Sheet1.Cells(filteredIn(count), sprTDSNew.enumcolTDS.SrNo).Text))
+                            Else
+                                strSelectedTransactionIDs = strSelectedTransactionIDs & ", " & CStr(Val(sprTransDetails_Sheet1.Cells(filteredIn(count), sprTDSNew.enumcolTDS.SrNo).Text))
+                            End If
                         End If
                         If Val(sprTransDetails_Sheet1.Cells(filteredIn(count), sprTDSNew.enumcolTDS.DeducteeNatureID).Value) = 0 Then 'Prepare Entry
                             dblTaxRate = 0
@@ -354,6 +357,11 @@ ErrHandler:
         Dim rowfilter As FarPoint.Win.Spread.HideRowFilter
 
         Dim dtChallan As DataTable
+
+        If (cboQuarter.SelectedIndex = -1 Or cboReturnType.SelectedIndex = -1) Then
+            MsgBox("First Select the Quarter and ReturnType for which you want to Prepare the Challan", MsgBoxStyle.Information)
+            Exit Sub
+        End If
 
         ClearTransaction()
 
