@@ -29,6 +29,10 @@ Partial Public Class frmNonSalaryTDS
         On Error Resume Next
         ' A fresh document for each preview keeps tick marks and words from the previous challan
         ' out of this one.
+        If Report.ReportToView IsNot Nothing Then
+            Report.ReportToView.Close()
+            Report.ReportToView.Dispose()
+        End If
         Report.ReportToView = Nothing
         Report.ReportToView = New CrystalDecisions.CrystalReports.Engine.ReportDocument
         Report.ReportToView.Load(Application.StartupPath & "\Reports\Challan281.rpt", OpenReportMethod.OpenReportByDefault)
@@ -246,9 +250,9 @@ Partial Public Class frmNonSalaryTDS
         End While
 
         MsgBox("Save the challan file in the same folder where you will save the text file of the e-TDS Return", MsgBoxStyle.Information)
-        ' Waits for the TAN_NO field, since the search form filled below is not there until that
-        ' page loads.
-        While (frmWeb.WebBrowser1.Document.GetElementById("TAN_NO").Name.ToString = "")
+        ' While the page is still loading, waits for the TAN_NO field, since the search form filled
+        ' below is not there until that page loads.
+        While (frmWeb.WebBrowser1.ReadyState <> WebBrowserReadyState.Complete AndAlso frmWeb.WebBrowser1.Document.GetElementById("TAN_NO").Name.ToString = "")
             Application.DoEvents()
         End While
 
@@ -398,14 +402,14 @@ ErrHandler:
             strChallanMode = sprChallan_Sheet1.Cells(iRow, 11).Text
             strChallanNo = sprChallan_Sheet1.Cells(iRow, 12).Text
             strBSR = sprChallan_Sheet1.Cells(iRow, 13).Text
-            ' A column 14 that is not a date makes CDate throw. The handler then stops the loop,
-            ' later rows stay unmarked, and blnSuccessful is not set. Valid dates become ddMMyyyy,
-            ' so 5 July 2025 gives "05072025".
-            strChallanDate = CDate(sprChallan_Sheet1.Cells(iRow, 14).Text).ToString("ddMMyyyy")
             strTemp = sprChallan_Sheet1.Cells(iRow, 2).Text
             ' Only rows whose mode in column 11 starts with "C" are checked. Other rows keep their
             ' earlier mark and colour.
             If Strings.Left(strChallanMode, 1) = "C" Then
+                ' On a checked row, a column 14 that is not a date makes CDate throw. The handler
+                ' then stops the loop, later rows stay unmarked, and blnSuccessful is not set.
+                ' Valid dates become ddMMyyyy, so 5 July 2025 gives "05072025".
+                strChallanDate = CDate(sprChallan_Sheet1.Cells(iRow, 14).Text).ToString("ddMMyyyy")
 
                 If cboReturnType.Text = "Original" Then
 
