@@ -97,7 +97,7 @@ Err_Handler:
         ' of this assessee in the year table. ID is selected so the write-back can find each row.
         sSql = "Select ID,NatureOfPayment,ReturnSecCode From " & sTable &
             " Where AssesseeNo=" & Val(lblAssesseeNo.Text) &
-            " And ReturnSecCode IN('194A','194B','194BB','194C','194D','194EE','194F','194G','194H','194I','194I(a)','194I(b)','194J','194J(a)','194J(b)','194LA','194LBA','194DA','192A','194LBB')"
+            " And ReturnSecCode IN('194A','194B','194BB','194C','194D','194EE','194F','194G','194H','194I','194I(a)','194I(b)','194J','194J(a)','194J(b)','194LA','194LBA','194DA','192A','194LBB','194LBC','194IC','194N','194K','194R','194S','194T')"
 
         dt = Connect.GetTable(sSql)
 
