@@ -147,10 +147,10 @@ Partial Public Class frmNonSalaryTDS
                         ' Transaction rows are matched to the deductee master by DeducteeName and
                         ' AssesseeNo, and only master rows for form 26Q are used. The update is
                         ' limited to the current assessee and the collected IDs.
-                        strSQL = "Update " & StrTransactionTable &
+                        strSQL = "Update " & StrTransactionTable & If(blnIsMySql, ", " & strDeducteeMaster, "") &
                                   " Set " & StrTransactionTable & ".PAN =" & strDeducteeMaster & ".PAN ," &
                                   StrTransactionTable & ".DeducteeStatus=" & strDeducteeMaster & ".Status " &
-                                  " From " & strDeducteeMaster &
+                                  If(blnIsMySql, "", " From " & strDeducteeMaster) &
                                   " Where " & StrTransactionTable & ".DeducteeName = " & strDeducteeMaster & ".DeducteeName  " &
                                   " and " & StrTransactionTable & ".AssesseeNo = " & strDeducteeMaster & ".AssesseeNo  " &
                                   " And " & strDeducteeMaster & ".FormNo ='26Q'  " &
@@ -161,7 +161,7 @@ Partial Public Class frmNonSalaryTDS
                     End If
                 End If
                 Call LoadAllTransaction(False)
-                MsgBox("PAN and Status Updated for the selected records from Deductee Master", MsgBoxStyle.OkOnly)
+                If strTxt <> "" Then MsgBox("PAN and Status Updated for the selected records from Deductee Master", MsgBoxStyle.OkOnly)
             End If
         End If
 
@@ -247,10 +247,10 @@ PROC_ERR:
 
                     strTxt = String.Join(", ", Array.ConvertAll(strTxt.Split(","c), Function(strId As String) CStr(Val(strId))))
 
-                    strSQL = "Update " & StrTransactionTable &
+                    strSQL = "Update " & StrTransactionTable & If(blnIsMySql, ", " & strDeducteeMaster, "") &
                               " Set " & StrTransactionTable & ".PAN =" & strDeducteeMaster & ".PAN ," &
                               StrTransactionTable & ".DeducteeStatus=" & strDeducteeMaster & ".Status " &
-                              " From " & strDeducteeMaster &
+                              If(blnIsMySql, "", " From " & strDeducteeMaster) &
                               " Where " & StrTransactionTable & ".DeducteeName = " & strDeducteeMaster & ".DeducteeName  " &
                               " and " & StrTransactionTable & ".AssesseeNo = " & strDeducteeMaster & ".AssesseeNo  " &
                               " And " & strDeducteeMaster & ".FormNo ='26Q'  " &
@@ -261,7 +261,7 @@ PROC_ERR:
                 End If
             End If
             Call LoadAllTransaction(False)
-            MsgBox("PAN and Status Updated Successfully from Deductee Master.", MsgBoxStyle.OkOnly)
+            If strTxt <> "" Then MsgBox("PAN and Status Updated Successfully from Deductee Master.", MsgBoxStyle.OkOnly)
         End If
 
 PROC_EXIT:
