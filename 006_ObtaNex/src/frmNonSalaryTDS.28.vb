@@ -162,6 +162,9 @@ L1:     MsgBox("Error at frmNonSalaryTDS : picDSCUtility_Click " & vbCrLf & Err.
     ''' </summary>
     Private Sub GenerateZIPFile()
         On Error GoTo L1
+        Dim sourceFile As FileStream = Nothing
+        Dim destinationFile As FileStream = Nothing
+        Dim zipStream As ICSharpCode.SharpZipLib.Zip.ZipOutputStream = Nothing
         Dim flnm As String = "27A_" & frmAssesseeIndex.txtTAN.Text & "_26Q_" & cboQuarter.Text & "_" & Strings.Left(lblFY.Text, 4) & Strings.Right(lblFY.Text, 2) & ".pdf"
         If Dir(str27APath & flnm, FileAttribute.Directory) <> "" Then
             Dim targetPath As String
@@ -178,9 +181,9 @@ L1:     MsgBox("Error at frmNonSalaryTDS : picDSCUtility_Click " & vbCrLf & Err.
             If System.IO.File.Exists(targetPath) = True Then
                 Exit Sub
             End If
-            Dim sourceFile As FileStream = New FileStream(strOutFilePath, FileMode.Open, FileAccess.Read)
-            Dim destinationFile As FileStream = New FileStream(targetPath, FileMode.Create, FileAccess.Write)
-            Dim zipStream As ICSharpCode.SharpZipLib.Zip.ZipOutputStream = New ICSharpCode.SharpZipLib.Zip.ZipOutputStream(destinationFile)
+            sourceFile = New FileStream(strOutFilePath, FileMode.Open, FileAccess.Read)
+            destinationFile = New FileStream(targetPath, FileMode.Create, FileAccess.Write)
+            zipStream = New ICSharpCode.SharpZipLib.Zip.ZipOutputStream(destinationFile)
             ' The entry inside the zip has the FVU file's own name, without its folder.
             Dim zipEntry As ICSharpCode.SharpZipLib.Zip.ZipEntry = New ZipEntry(Path.GetFileName(strOutFilePath))
             zipStream.PutNextEntry(zipEntry)
@@ -201,7 +204,11 @@ L1:     MsgBox("Error at frmNonSalaryTDS : picDSCUtility_Click " & vbCrLf & Err.
             timFVUZip.Enabled = False
         End If
 
-L0:     Exit Sub
+L0:     On Error Resume Next
+        If zipStream IsNot Nothing Then zipStream.Close()
+        If destinationFile IsNot Nothing Then destinationFile.Close()
+        If sourceFile IsNot Nothing Then sourceFile.Close()
+        Exit Sub
 L1:     MsgBox("frmNonSalaryTDS - GenerateZIPFile :" & vbCrLf & Err.Description)
         Resume L0
 
