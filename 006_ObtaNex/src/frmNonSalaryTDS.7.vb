@@ -59,22 +59,20 @@ Partial Public Class frmNonSalaryTDS
                         sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(((dblTotalTax / 106.08) * 100), 0)
                         dblBaseTax = Math.Round(((dblTotalTax / 106.08) * 100), 0)
                         sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblBaseTax * (2 / 100), 0)
-                        ' The cell shows the surcharge in whole units, but two decimals are kept
-                        ' here because the cess and the balancing check below use this figure.
-                        ' Example: base 943 gives a cell value of 19 and 18.86 kept here.
-                        dblSurchTaxes = Math.Round(dblBaseTax * (2 / 100), 2)
-                        ' Rounding each part separately can leave the parts a fraction away from
-                        ' the total. Only then is the cess adjusted, which can leave it with
-                        ' decimals.
+                        ' The surcharge is kept in whole units, as the cell shows it, for the
+                        ' cess and the balancing check below. Example: base 943 gives 19.
+                        dblSurchTaxes = Math.Round(dblBaseTax * (2 / 100), 0)
+                        ' Rounding each part separately can leave the parts a rupee away from
+                        ' the total. Only then is the cess adjusted.
                         If dblBaseTax + dblSurchTaxes + (Math.Round((dblBaseTax + dblSurchTaxes) * (4 / 100), 0)) <> dblTotalTax Then
                             ' When base + surcharge + rounded cess comes out above the total, the
                             ' excess is taken off the cess so the three parts add up to the total.
-                            ' Example: total 1001 gives base 944, surcharge 18.88 and cess 39,
-                            ' which sum to 1001.88, so the cess becomes 38.12.
+                            ' Example: total 1001 gives base 944, surcharge 19 and cess 39,
+                            ' which sum to 1002, so the cess becomes 38.
                             If dblBaseTax + dblSurchTaxes + (Math.Round((dblBaseTax + dblSurchTaxes) * (4 / 100), 0)) >= dblTotalTax Then
                                 sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblBaseTax + dblSurchTaxes) * (4 / 100), 0) - ((dblBaseTax + dblSurchTaxes + (Math.Round((dblBaseTax + dblSurchTaxes) * (4 / 100), 0))) - dblTotalTax)
                             Else
-                                sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblBaseTax + dblSurchTaxes) * (4 / 100), 0) - (dblTotalTax - (dblBaseTax + dblSurchTaxes + (Math.Round((dblBaseTax + dblSurchTaxes) * (4 / 100), 0))))
+                                sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblBaseTax + dblSurchTaxes) * (4 / 100), 0) + (dblTotalTax - (dblBaseTax + dblSurchTaxes + (Math.Round((dblBaseTax + dblSurchTaxes) * (4 / 100), 0))))
                             End If
                         Else
                             sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblBaseTax + dblSurchTaxes) * (4 / 100), 0)
@@ -85,12 +83,12 @@ Partial Public Class frmNonSalaryTDS
                         sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(((dblTotalTax / 105.6) * 100), 0)
                         dblBaseTax = Math.Round(((dblTotalTax / 105.6) * 100), 0)
                         sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblBaseTax * (2 / 100), 0)
-                        dblSurchTaxes = Math.Round(dblBaseTax * (2 / 100), 2)
+                        dblSurchTaxes = Math.Round(dblBaseTax * (2 / 100), 0)
                         If dblBaseTax + dblSurchTaxes + (Math.Round((dblBaseTax + dblSurchTaxes) * (3 / 100), 0)) <> dblTotalTax Then
                             If dblBaseTax + dblSurchTaxes + (Math.Round((dblBaseTax + dblSurchTaxes) * (3 / 100), 0)) >= dblTotalTax Then
                                 sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblBaseTax + dblSurchTaxes) * (3 / 100), 0) - ((dblBaseTax + dblSurchTaxes + (Math.Round((dblBaseTax + dblSurchTaxes) * (3 / 100), 0))) - dblTotalTax)
                             Else
-                                sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblBaseTax + dblSurchTaxes) * (3 / 100), 0) - (dblTotalTax - (dblBaseTax + dblSurchTaxes + (Math.Round((dblBaseTax + dblSurchTaxes) * (3 / 100), 0))))
+                                sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblBaseTax + dblSurchTaxes) * (3 / 100), 0) + (dblTotalTax - (dblBaseTax + dblSurchTaxes + (Math.Round((dblBaseTax + dblSurchTaxes) * (3 / 100), 0))))
                             End If
                         Else
                             sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblBaseTax + dblSurchTaxes) * (3 / 100), 0)
@@ -125,7 +123,7 @@ Partial Public Class frmNonSalaryTDS
                         If dblBaseTax + (Math.Round((dblBaseTax + dblSurchTaxes) * (4 / 100), 0)) >= dblTotalTax Then
                             sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblBaseTax + dblSurchTaxes) * (4 / 100), 0) - ((dblBaseTax + (Math.Round((dblBaseTax + dblSurchTaxes) * (4 / 100), 0))) - dblTotalTax)
                         Else
-                            sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblBaseTax + dblSurchTaxes) * (4 / 100), 0) - (dblTotalTax - (dblBaseTax + (Math.Round((dblBaseTax + dblSurchTaxes) * (4 / 100), 0))))
+                            sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblBaseTax + dblSurchTaxes) * (4 / 100), 0) + (dblTotalTax - (dblBaseTax + (Math.Round((dblBaseTax + dblSurchTaxes) * (4 / 100), 0))))
                         End If
                     Else
                         sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblBaseTax + dblSurchTaxes) * (4 / 100), 0)
@@ -140,7 +138,7 @@ Partial Public Class frmNonSalaryTDS
                         If dblBaseTax + (Math.Round((dblBaseTax + dblSurchTaxes) * (3 / 100), 0)) >= dblTotalTax Then
                             sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblBaseTax + dblSurchTaxes) * (3 / 100), 0) - ((dblBaseTax + (Math.Round((dblBaseTax + dblSurchTaxes) * (3 / 100), 0))) - dblTotalTax)
                         Else
-                            sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblBaseTax + dblSurchTaxes) * (3 / 100), 0) - (dblTotalTax - (dblBaseTax + (Math.Round((dblBaseTax + dblSurchTaxes) * (3 / 100), 0))))
+                            sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblBaseTax + dblSurchTaxes) * (3 / 100), 0) + (dblTotalTax - (dblBaseTax + (Math.Round((dblBaseTax + dblSurchTaxes) * (3 / 100), 0))))
                         End If
                     Else
                         sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblBaseTax + dblSurchTaxes) * (3 / 100), 0)
