@@ -67,7 +67,7 @@ Partial Public Class frm144_NonSalaryNonResidence
                     If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) >= dblTotal Then
                         sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) - ((dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)) - dblTotal)
                     Else
-                        sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) - (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)))
+                        sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) + (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)))
                     End If
                 End If
 
@@ -84,7 +84,7 @@ Partial Public Class frm144_NonSalaryNonResidence
                     If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) >= dblTotal Then
                         sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) - ((dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)) - dblTotal)
                     Else
-                        sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) - (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)))
+                        sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) + (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)))
                     End If
                 End If
             End If
@@ -115,10 +115,9 @@ Partial Public Class frm144_NonSalaryNonResidence
                             sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTotal / 109.2 * 100, intDigits)
                             dblTax = Math.Round(dblTotal / 109.2 * 100, intDigits)
                             sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblTax * 0.05, intDigits)
-                            ' The surcharge is kept to two decimals here, while the cell above
-                            ' gets it rounded to whole rupees. The cess test below uses this
-                            ' two-decimal value, so the cess can come out fractional.
-                            dblSurcharge = Math.Round((dblTax * 0.05), 2)
+                            ' The surcharge is kept rounded as the cell above gets it, so the
+                            ' cess test below uses the same value as the number on screen.
+                            dblSurcharge = Math.Round((dblTax * 0.05), intDigits)
                             If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) = dblTotal Then
 
                                 sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)
@@ -126,7 +125,7 @@ Partial Public Class frm144_NonSalaryNonResidence
                                 If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) >= dblTotal Then
                                     sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) - ((dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)) - dblTotal)
                                 Else
-                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) - (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)))
+                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) + (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)))
                                 End If
                             End If
                         Else
@@ -135,14 +134,14 @@ Partial Public Class frm144_NonSalaryNonResidence
                             sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTotal / 108.15 * 100, intDigits)
                             dblTax = Math.Round(dblTotal / 108.15 * 100, intDigits)
                             sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblTax * 0.05, intDigits)
-                            dblSurcharge = Math.Round((dblTax * 0.05), 2)
+                            dblSurcharge = Math.Round((dblTax * 0.05), intDigits)
                             If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) = dblTotal Then
                                 sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)
                             Else
                                 If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) >= dblTotal Then
                                     sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) - ((dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)) - dblTotal)
                                 Else
-                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) - (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)))
+                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) + (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)))
                                 End If
                             End If
                         End If
@@ -154,14 +153,14 @@ Partial Public Class frm144_NonSalaryNonResidence
                             sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTotal / 106.08 * 100, intDigits)
                             dblTax = Math.Round(dblTotal / 106.08 * 100, intDigits)
                             sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblTax * 0.02, intDigits)
-                            dblSurcharge = Math.Round((dblTax * 0.02), 2)
+                            dblSurcharge = Math.Round((dblTax * 0.02), intDigits)
                             If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) = dblTotal Then
                                 sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)
                             Else
                                 If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) >= dblTotal Then
                                     sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) - ((dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)) - dblTotal)
                                 Else
-                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) - (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)))
+                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) + (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)))
                                 End If
                             End If
                         Else
@@ -170,14 +169,14 @@ Partial Public Class frm144_NonSalaryNonResidence
                             sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTotal / 105.06 * 100, intDigits)
                             dblTax = Math.Round(dblTotal / 105.06 * 100, intDigits)
                             sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblTax * 0.02, intDigits)
-                            dblSurcharge = Math.Round((dblTax * 0.02), 2)
+                            dblSurcharge = Math.Round((dblTax * 0.02), intDigits)
                             If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) = dblTotal Then
                                 sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)
                             Else
                                 If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) >= dblTotal Then
                                     sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) - ((dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)) - dblTotal)
                                 Else
-                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) - (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)))
+                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) + (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)))
                                 End If
                             End If
                         End If
@@ -186,19 +185,19 @@ Partial Public Class frm144_NonSalaryNonResidence
                             sprEntry_Sheet1.Cells(6, 3).Value = Math.Round(dblAmountPaid * dblTDSRate / 100, intDigits)
                             dblTotal = Math.Round(dblAmountPaid * dblTDSRate / 100, intDigits)
                             ' The divisor is 100 × (1 + surcharge) × (1 + cess): 100 × 1.10 × 1.04
-                            ' = 114.4. A total of 10000 gives tax 8741 and surcharge 874.1. The
-                            ' cess rounds to 385, and the sum of 10000.1 cuts it to 384.9.
+                            ' = 114.4. A total of 10000 gives tax 8741, surcharge 874 and cess
+                            ' 385, which add back to 10000.
                             sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTotal / 114.4 * 100, intDigits)
                             dblTax = Math.Round(dblTotal / 114.4 * 100, intDigits)
                             sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblTax * 0.1, intDigits)
-                            dblSurcharge = Math.Round((dblTax * 0.1), 2)
+                            dblSurcharge = Math.Round((dblTax * 0.1), intDigits)
                             If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) = dblTotal Then
                                 sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)
                             Else
                                 If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) >= dblTotal Then
                                     sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) - ((dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)) - dblTotal)
                                 Else
-                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) - (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)))
+                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) + (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)))
                                 End If
                             End If
                         Else
@@ -207,14 +206,14 @@ Partial Public Class frm144_NonSalaryNonResidence
                             sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTotal / 113.3 * 100, intDigits)
                             dblTax = Math.Round(dblTotal / 113.3 * 100, intDigits)
                             sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblTax * 0.1, intDigits)
-                            dblSurcharge = Math.Round((dblTax * 0.1), 2)
+                            dblSurcharge = Math.Round((dblTax * 0.1), intDigits)
                             If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) = dblTotal Then
                                 sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)
                             Else
                                 If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) >= dblTotal Then
                                     sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) - ((dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)) - dblTotal)
                                 Else
-                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) - (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)))
+                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) + (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)))
                                 End If
                             End If
                         End If
@@ -227,14 +226,14 @@ Partial Public Class frm144_NonSalaryNonResidence
                             sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTotal / 116.48 * 100, intDigits)
                             dblTax = Math.Round(dblTotal / 116.48 * 100, intDigits)
                             sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblTax * 0.12, intDigits)
-                            dblSurcharge = Math.Round((dblTax * 0.12), 2)
+                            dblSurcharge = Math.Round((dblTax * 0.12), intDigits)
                             If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) = dblTotal Then
                                 sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)
                             Else
                                 If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) >= dblTotal Then
                                     sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) - ((dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)) - dblTotal)
                                 Else
-                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) - (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)))
+                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) + (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)))
                                 End If
                             End If
                         Else
@@ -243,14 +242,14 @@ Partial Public Class frm144_NonSalaryNonResidence
                             sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTotal / 115.36 * 100, intDigits)
                             dblTax = Math.Round(dblTotal / 115.36 * 100, intDigits)
                             sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblTax * 0.12, intDigits)
-                            dblSurcharge = Math.Round((dblTax * 0.12), 2)
+                            dblSurcharge = Math.Round((dblTax * 0.12), intDigits)
                             If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) = dblTotal Then
                                 sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)
                             Else
                                 If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) >= dblTotal Then
                                     sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) - ((dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)) - dblTotal)
                                 Else
-                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) - (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)))
+                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) + (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)))
                                 End If
                             End If
                         End If
@@ -262,14 +261,14 @@ Partial Public Class frm144_NonSalaryNonResidence
                             sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTotal / 119.6 * 100, intDigits)
                             dblTax = Math.Round(dblTotal / 119.6 * 100, intDigits)
                             sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblTax * 0.15, intDigits)
-                            dblSurcharge = Math.Round((dblTax * 0.15), 2)
+                            dblSurcharge = Math.Round((dblTax * 0.15), intDigits)
                             If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) = dblTotal Then
                                 sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)
                             Else
                                 If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) >= dblTotal Then
                                     sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) - ((dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)) - dblTotal)
                                 Else
-                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) - (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)))
+                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits) + (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.04), intDigits)))
                                 End If
                             End If
                         Else
@@ -278,14 +277,14 @@ Partial Public Class frm144_NonSalaryNonResidence
                             sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(dblTotal / 118.45 * 100, intDigits)
                             dblTax = Math.Round(dblTotal / 118.45 * 100, intDigits)
                             sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblTax * 0.15, intDigits)
-                            dblSurcharge = Math.Round((dblTax * 0.15), 2)
+                            dblSurcharge = Math.Round((dblTax * 0.15), intDigits)
                             If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) = dblTotal Then
                                 sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)
                             Else
                                 If dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) >= dblTotal Then
                                     sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) - ((dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)) - dblTotal)
                                 Else
-                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) - (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)))
+                                    sprEntry_Sheet1.Cells(5, 3).Value = Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits) + (dblTotal - (dblTax + dblSurcharge + Math.Round(((dblTax + dblSurcharge) * 0.03), intDigits)))
                                 End If
                             End If
                         End If
@@ -376,8 +375,8 @@ Partial Public Class frm144_NonSalaryNonResidence
                 End Select
         End Select
         ' After any edit, the deducted total in (6,3) is rebuilt from the tax, surcharge and cess
-        ' cells. This replaces the rounded total the calculation wrote, so a fractional cess shows
-        ' up here. Row 7 then holds the amount paid minus this total.
+        ' cells. The rounded split adds up to the total the calculation wrote, so the same total
+        ' comes back here. Row 7 then holds the amount paid minus this total.
         sprEntry_Sheet1.Cells(6, 3).Value = Val(sprEntry_Sheet1.Cells(3, 3).Value) + Val(sprEntry_Sheet1.Cells(4, 3).Value) + Val(sprEntry_Sheet1.Cells(5, 3).Value)
         sprEntry_Sheet1.Cells(7, 3).Value = Val(sprEntry_Sheet1.Cells(5, 1).Value) - Val(sprEntry_Sheet1.Cells(6, 3).Value)
         ' (2,11) is "Y" only when the tax part is above zero. A zero or negative tax gives "N".
