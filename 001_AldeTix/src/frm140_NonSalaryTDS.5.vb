@@ -299,9 +299,9 @@ ExitErrLine:
                 sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(l_TDSAmt / 106.08 * 100, 0)
                 l_dblNetAmt = Math.Round(l_TDSAmt / 106.08 * 100, 0)
                 sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(l_dblNetAmt * 0.02, 0)
-                ' The surcharge used for the cess is kept to two decimals, while the cell
-                ' shows it rounded to whole units.
-                l_dblSurchargeAmount = Math.Round(l_dblNetAmt * 0.02, 2)
+                ' The surcharge used for the cess is rounded to whole units, as the cell
+                ' shows it.
+                l_dblSurchargeAmount = Math.Round(l_dblNetAmt * 0.02, 0)
                 ' When net + surcharge + rounded cess does not equal the tax, the difference
                 ' goes into cess so the total matches exactly.
                 If ((l_dblNetAmt + l_dblSurchargeAmount + Math.Round((l_dblNetAmt + l_dblSurchargeAmount) * 0.04, 0)) <> l_TDSAmt) Then
@@ -317,7 +317,7 @@ ExitErrLine:
                 sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(l_TDSAmt / 114.4 * 100, 0)
                 l_dblNetAmt = Math.Round(l_TDSAmt / 114.4 * 100, 0)
                 sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(l_dblNetAmt * 0.1, 0)
-                l_dblSurchargeAmount = Math.Round(l_dblNetAmt * 0.1, 2)
+                l_dblSurchargeAmount = Math.Round(l_dblNetAmt * 0.1, 0)
                 sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((l_dblNetAmt + l_dblSurchargeAmount) * 0.04, 0)
                 If ((l_dblNetAmt + l_dblSurchargeAmount + Math.Round((l_dblNetAmt + l_dblSurchargeAmount) * 0.04, 0)) <> l_TDSAmt) Then
                     If (l_dblNetAmt + l_dblSurchargeAmount + Math.Round((l_dblNetAmt + l_dblSurchargeAmount) * 0.04, 0) >= l_TDSAmt) Then
