@@ -71,4 +71,47 @@ Public Class NonResidentAndTcsTests
         Assert.Empty(Ui.Messages)
         Ui.Run(Sub() f.Close())
     End Sub
+
+    ''' <summary>Opens 27Q, types the amount and picks the sportsman nature in the grid's list; returns the split (base, surcharge, cess) and the total.</summary>
+    Private Function RoundedSplit(amount As Integer) As Double()
+        Ui.Run(Sub() Click(List(), "lbl27Q1_Click"))
+        Dim f = OpenForm("frmNonSalaryNonResidence")
+        Dim fy = Ui.Run(Function() Field(Of Control)(f, "lblFY").Text)
+        Dim split = Ui.Run(Function()
+                               Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprEntry_Sheet1")
+                               sheet.Cells(2, 1).Value = "TOURING PLAYER"
+                               sheet.Cells(0, 1).Value = "20/06/" & fy.Substring(0, 4)
+                               sheet.Cells(1, 1).Value = "20/06/" & fy.Substring(0, 4)
+                               sheet.Cells(3, 5).Value = "AAAPT1234T"
+                               sheet.Cells(5, 1).Value = amount
+                               Dim spread = Field(Of FarPoint.Win.Spread.FpSpread)(f, "sprEntry")
+                               spread.Focus()
+                               sheet.SetActiveCell(3, 1)
+                               spread.GetType().GetMethod("StartEditing", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(spread, New Object() {Nothing})
+                               Dim combo = spread.Controls.OfType(Of ComboBox)().Single()
+                               combo.SelectedIndex = combo.Items.IndexOf("Payment to a non-resident foreign citizen sportsman/entertainer or non-resident sports association")
+                               Return {3, 4, 5, 6}.Select(Function(r) Val(sheet.Cells(r, 3).Value)).ToArray()
+                           End Function)
+        Ui.Run(Sub() f.Close())
+        Return split
+    End Function
+
+    <Fact>
+    Public Sub Form27Q_RoundedSplit_PartsAddUpToTheTotal()
+        NewAssessee()
+        Ui.Messages.Clear()
+        Dim kept = GlobalValue("blnRoundTDS")
+        SetGlobal("blnRoundTDS", True)
+        Try
+            ' 63 at 20.8% (cess only) is 13: base 12.5 goes to 12, cess 0.48 to 0, and the rupee
+            ' short is added to the cess.
+            Assert.Equal({12.0, 0.0, 1.0, 13.0}, RoundedSplit(63))
+            ' 6000123 at 22.88% (10% surcharge and cess) is 1372828: base 1200024, surcharge 120002
+            ' as shown, cess 52801 and the rupee short added to it.
+            Assert.Equal({1200024.0, 120002.0, 52802.0, 1372828.0}, RoundedSplit(6000123))
+        Finally
+            SetGlobal("blnRoundTDS", kept)
+        End Try
+        Assert.Empty(Ui.Messages)
+    End Sub
 End Class
