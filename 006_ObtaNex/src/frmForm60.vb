@@ -5,7 +5,7 @@ Public Class frmForm60
 
     Dim blnMarginCHange As Boolean
     Private Sub frmForm60_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        On Error Resume Next
+        On Error GoTo ErrHandler
         Me.MdiParent = MDIParent1
         Me.BackColor = frmAssesseeIndex.BackColor
         Me.BackgroundImage = frmAssesseeIndex.btnImage.BackgroundImage
