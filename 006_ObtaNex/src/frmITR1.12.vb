@@ -1006,10 +1006,10 @@ Partial Public Class frmITR1
                 End Select
             Next
             Bank_Cb.SetFontAndSize(Bank_Font, 30)
-            ' Val turns the cell value into a Double, and assigning it to a String prints it back
-            ' as plain digits. A zero amount prints a single 0 in the rightmost box. A fractional
-            ' amount keeps its decimal separator, which takes a box of its own.
-            sFData = Val(sprIT_Sheet1.Cells(iCntr, 5).Value)
+            ' Val turns the cell value into a Double, rounded to whole rupees, and assigning it to a
+            ' String prints it back as plain digits. A zero amount prints a single 0 in the
+            ' rightmost box, and no decimal separator takes a box.
+            sFData = Math.Round(Val(sprIT_Sheet1.Cells(iCntr, 5).Value), MidpointRounding.AwayFromZero)
             Bank_Cb.SetCharacterSpacing(0.0!)
             For jCntr = sFData.Length - 1 To 0 Step -1
                 sVal = sFData.Substring(jCntr, 1)
@@ -1091,7 +1091,7 @@ Partial Public Class frmITR1
             ' The size goes back to 30 here because the name above switched to 18. Each field sets
             ' its own size, so blocks can be moved without inheriting a wrong size.
             Bank_Cb.SetFontAndSize(Bank_Font, 30)
-            sFData = Val(sprTDS1_Sheet1.Cells(iCntr, 3).Value)
+            sFData = Math.Round(Val(sprTDS1_Sheet1.Cells(iCntr, 3).Value), MidpointRounding.AwayFromZero)
             Bank_Cb.SetCharacterSpacing(0.0!)
             For jCntr = sFData.Length - 1 To 0 Step -1
                 sVal = sFData.Substring(jCntr, 1)
@@ -1118,7 +1118,7 @@ Partial Public Class frmITR1
             Next
 
             Bank_Cb.SetFontAndSize(Bank_Font, 30)
-            sFData = Val(sprTDS1_Sheet1.Cells(iCntr, 4).Value)
+            sFData = Math.Round(Val(sprTDS1_Sheet1.Cells(iCntr, 4).Value), MidpointRounding.AwayFromZero)
             Bank_Cb.SetCharacterSpacing(0.0!)
             For jCntr = sFData.Length - 1 To 0 Step -1
                 sVal = sFData.Substring(jCntr, 1)
@@ -1151,6 +1151,7 @@ Partial Public Class frmITR1
         Bank_Cb.EndText()
         Bank_Doc.Close()
         Bank_Fs.Close()
+        Bank_Ref.Close()
     End Sub
 #End Region
 
