@@ -419,6 +419,7 @@ Partial Public Class frmITR1
 		' Closing the document writes the PDF out. The stream is closed only after that.
 		objPdfDocument.Close()
 		fileStream.Close()
+		objPdfReader.Close()
 
 	End Sub
 
@@ -559,6 +560,7 @@ Partial Public Class frmITR1
 		cb.EndText()
 		objPdfDocument.Close()
 		fileStream.Close()
+		objPdfReader.Close()
 	End Sub
 
 End Class
