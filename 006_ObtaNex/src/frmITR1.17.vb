@@ -318,6 +318,7 @@ Partial Public Class frmITR1
         ' Closing the document writes the finished PDF to the stream.
         doc.Close()
         fs.Close()
+        reader.Close()
 
     End Sub
 
