@@ -136,7 +136,9 @@ Partial Public Class frmITR1
             ' The name wraps between x 132 and 240 at 7 points, starting 14 points above the row's
             ' baseline.
             objcolumn.SetSimpleColumn(phra, 132, yCordinate + 14, 240, 0, 10.0F, Element.ALIGN_LEFT)
+            pdfContentByte.EndText()
             objcolumn.Go()
+            pdfContentByte.BeginText()
 
             pdfContentByte.SetFontAndSize(pdfFont, 7.5!)
             strData = sprTDS2_Sheet1.Cells(0, 3).Text
@@ -171,7 +173,9 @@ Partial Public Class frmITR1
             Dim phra As New Paragraph(strData)
             phra.Font.Size = 7.0
             objcolumn.SetSimpleColumn(phra, 132, yCordinate + 14, 240, 0, 10.0F, Element.ALIGN_LEFT)
+            pdfContentByte.EndText()
             objcolumn.Go()
+            pdfContentByte.BeginText()
 
             pdfContentByte.SetFontAndSize(pdfFont, 7.5!)
             strData = sprTDS2_Sheet1.Cells(1, 3).Text
@@ -206,7 +210,9 @@ Partial Public Class frmITR1
             Dim phra As New Paragraph(strData)
             phra.Font.Size = 7.0
             objcolumn.SetSimpleColumn(phra, 132, yCordinate + 14, 240, 0, 10.0F, Element.ALIGN_LEFT)
+            pdfContentByte.EndText()
             objcolumn.Go()
+            pdfContentByte.BeginText()
 
             pdfContentByte.SetFontAndSize(pdfFont, 7.5!)
             strData = sprTDS2_Sheet1.Cells(2, 3).Text
@@ -241,7 +247,9 @@ Partial Public Class frmITR1
             Dim phra As New Paragraph(strData)
             phra.Font.Size = 7.0
             objcolumn.SetSimpleColumn(phra, 132, yCordinate + 14, 240, 0, 10.0F, Element.ALIGN_LEFT)
+            pdfContentByte.EndText()
             objcolumn.Go()
+            pdfContentByte.BeginText()
 
             pdfContentByte.SetFontAndSize(pdfFont, 7.5!)
             strData = sprTDS2_Sheet1.Cells(3, 3).Text
@@ -280,7 +288,9 @@ Partial Public Class frmITR1
             phra.Font.Size = 8.0
             ' The name wraps between x 158 and 258, starting 14 points above the row's baseline.
             objcolumn.SetSimpleColumn(phra, 158, yCordinate + 14, 258, 0, 10.0F, Element.ALIGN_LEFT)
+            pdfContentByte.EndText()
             objcolumn.Go()
+            pdfContentByte.BeginText()
 
             pdfContentByte.SetFontAndSize(pdfFont, 8.0!)
             strData = sprTCS_Sheet1.Cells(icntr, 3).Text
