@@ -105,7 +105,9 @@ Partial Public Class frmITR1
             ' The text from column 2 may wrap. It is laid out in a box 107 points wide (x 117 to
             ' 224), starting 14 points above the row's baseline, with 10-point leading.
             variable_col_text.SetSimpleColumn(p1, 117, Y + 14, 224, 0, 10, Element.ALIGN_LEFT)
+            cb.EndText()
             variable_col_text.Go()
+            cb.BeginText()
 
             cb.SetFontAndSize(pdfFont, 7.5)
             strText = sprTDS2_Sheet1.Cells(i, 3).Text
