@@ -576,7 +576,9 @@ PreviewFailed:
         contentByte.SetCharacterSpacing(0)
         contentByte.ShowTextAligned(PdfContentByte.ALIGN_RIGHT, Text, 556, 92, 0)
         ' This renders the e-mail column set up earlier; before this call it is only positioned.
+        contentByte.EndText()
         col.Go()
+        contentByte.BeginText()
 
 
         ' EndText closes the BeginText block. The document must close before the stream so the
