@@ -83,4 +83,21 @@ Public Class ITR1ScheduleTests
         Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error"))
         CloseForm("frmITR1")
     End Sub
+
+    ' Interest under 234B and under 234C saved with the return comes back, each in its own box.
+    <Fact>
+    Public Sub Interest234BAnd234C_AreReadBack()
+        TheAssessee()
+        Dim f = OpenByMenu("ToolStripMenuItem9_Click", "frmITR1")
+        Ui.Run(Sub()
+                   SetText(f, "txt234B", "150")
+                   SetText(f, "txt234C", "275")
+                   Press(f, "btnSave")
+               End Sub)
+        CloseForm("frmITR1")
+        f = OpenByMenu("ToolStripMenuItem9_Click", "frmITR1")
+        Assert.Equal({"150", "275"}, Ui.Run(Function() {Field(Of Control)(f, "txt234B").Text, Field(Of Control)(f, "txt234C").Text}))
+        Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error"))
+        CloseForm("frmITR1")
+    End Sub
 End Class
