@@ -225,6 +225,33 @@ Public Class PanTanTests
         CloseForm("frmForm49AA")
     End Sub
 
+    ' A TAN application saved with its AO code, area code and a "State Government" tick shows its
+    ' own area code when it is loaded after the save; untick the box and save again, and the tick
+    ' is gone from the saved application.
+    <Fact>
+    Public Sub Form49B_AreaCodeIsReadBack_AndAClearedTickStaysCleared()
+        TheAssessee()
+        Dim f = OpenByMenu("TANFormToolStripMenuItem_Click", "frmForm49B")
+        Dim name = "TAN APPLICANT " & (DateTime.Now.Ticks Mod 100000).ToString()
+        Ui.Run(Sub()
+                   Press(f, "btnNew")
+                   SetText(f, "txtNameOfApplicant", name)
+                   SetText(f, "txtAOCode", "PNE")
+                   SetText(f, "txtAreaCode", "WR")
+                   Field(Of CheckBox)(f, "chkCentralStateGovt1").Checked = True
+                   Press(f, "btnSave")
+               End Sub)
+        Assert.Equal("WR", Ui.Run(Function() Field(Of Control)(f, "txtAreaCode").Text))
+        Assert.Equal("State Government", CStr(Sql("Select CentralStateGovtTick from TDS_Form49B where ApplicantName='" & name & "'")))
+        Ui.Run(Sub()
+                   Field(Of CheckBox)(f, "chkCentralStateGovt1").Checked = False
+                   Press(f, "btnSave")
+               End Sub)
+        Assert.Equal(1L, CLng(Sql("Select count(*) from TDS_Form49B where ApplicantName='" & name & "' and CentralStateGovtTick is null")))
+        Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error"))
+        CloseForm("frmForm49B")
+    End Sub
+
     ' A TAN correction that changes the address (section 3 ticked), then New: the next correction
     ' starts with no section ticked.
     <Fact>
