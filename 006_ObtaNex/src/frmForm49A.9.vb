@@ -18,7 +18,7 @@ Partial Friend Class frmForm49A
         ' Val turns the label into a number, so non-numeric text becomes 0 and "12abc" becomes 12.
         ' One annexure row is kept per ID49A, and only the first matching row is used.
         Dim sSQL As String = "Select * From TDS_Form_No_49A_Annexure Where ID49A=" & Val(lblID.Text)
-        Dim sAssesseeName As String = txtAVerName.Text
+        Dim sAssesseeName As String = strAssesseeName
 
 
         CheckDatabaseConnection()
