@@ -147,7 +147,6 @@ Partial Public Class frmForm61A
 
 
                                 dt.Columns.Add("LastJointTransPartyCount")
-                                dt.Columns.Add("LastRevisionMode")
                                 dt.Columns.Add("LastTransactionDetailRecordNo")
                                 dt.Columns.Add("LastDateOfTransaction")
                                 dt.Columns.Add("LastTPName")
@@ -346,7 +345,6 @@ Partial Public Class frmForm61A
                     ' non-Original type the Last* columns exist but stay DBNull.
                     If cboReturnType.Text = "Revised" Then
                         newRow("LastJointTransPartyCount") = Val(strArray(30).ToString.Trim)
-                        newRow("LastRevisionMode") = strArray(31).ToString.Trim
                         newRow("LastTransactionDetailRecordNo") = strArray(32).ToString.Trim
                         ' The earlier transaction date follows the same culture-dependent parse
                         ' and format as the current date.
