@@ -245,7 +245,7 @@ L_ADD:
             ' Rows found here add a message but leave blnCheckForError unchanged. They reach the
             ' grid only when some other check also fails.
             While dr.Read()
-                lTransSrNo = IIf(IsDBNull(dr("SrNo")) = True, "", dr("SrNo"))
+                lTransSrNo = IIf(IsDBNull(dr("SrNo")) = True, 0, dr("SrNo"))
 
                 drNewRow = dtError.NewRow()
                 drNewRow("ValidationError") = "Transaction Details Row No. :" & lTransSrNo & " Joint Transaction Party Count must be >= 1 if Transaction Amount > 0"
@@ -261,7 +261,7 @@ L_ADD:
             cmdMy.Parameters.AddWithValue("@Type", cboReturnType.Text)
             Dim dr As MySqlDataReader = cmdMy.ExecuteReader()
             While dr.Read()
-                lTransSrNo = IIf(IsDBNull(dr("SrNo")) = True, "", dr("SrNo"))
+                lTransSrNo = IIf(IsDBNull(dr("SrNo")) = True, 0, dr("SrNo"))
                 drNewRow = dtError.NewRow()
 
                 drNewRow("ValidationError") = "Transaction Details Row No. :" & lTransSrNo & " Joint Transaction Party Count must be >= 1 if Transaction Amount > 0"
@@ -296,8 +296,8 @@ L_ADD:
                     If dblValues > 0 Then
                         ' The financial-year bounds come from lblFY. For "2015-2016", Left 4 gives
                         ' 2015 and Right 4 gives 2016, so the date must lie between 01/04/2015 and
-                        ' 31/03/2016 inclusive. Both literals are written day first.
-                        If ((CDate(sprTranDetail_Sheet1.Cells(i, 3).Text) > CDate("31/03/" & Strings.Right(Replace(lblFY.Text, "-", "_"), 4))) Or (CDate(sprTranDetail_Sheet1.Cells(i, 3).Text) < CDate("01/04/" & Strings.Left(Replace(lblFY.Text, "-", "_"), 4)))) And dblValues > 0 Then
+                        ' 31/03/2016 inclusive. Both bounds are built with DateSerial.
+                        If ((CDate(sprTranDetail_Sheet1.Cells(i, 3).Text) > DateSerial(CInt(Strings.Right(Replace(lblFY.Text, "-", "_"), 4)), 3, 31)) Or (CDate(sprTranDetail_Sheet1.Cells(i, 3).Text) < DateSerial(CInt(Strings.Left(Replace(lblFY.Text, "-", "_"), 4)), 4, 1))) And dblValues > 0 Then
                             blnCheckForError = True
                             drNewRow = dtError.NewRow()
                             drNewRow("ValidationError") = "Transaction Details Row No. :" & i + 1 & " Date of Transaction Must be within the F.Y. for which you are fling the return."
