@@ -552,6 +552,10 @@ Errhand:
         blnForm61AChanged = True
     End Sub
 
+    Private Sub mskOriginalRRDate_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles mskOriginalRRDate.TextChanged
+        blnForm61AChanged = True
+    End Sub
+
     Private Sub txtPreviousRRRNumber_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPreviousRRRNumber.Enter
         txtPreviousRRRNumber.SelectAll()
     End Sub
@@ -561,6 +565,10 @@ Errhand:
     End Sub
 
     Private Sub mskPreviousRRRDate_MaskInputRejected(ByVal sender As Object, ByVal e As System.Windows.Forms.MaskInputRejectedEventArgs) Handles mskPreviousRRRDate.MaskInputRejected
+        blnForm61AChanged = True
+    End Sub
+
+    Private Sub mskPreviousRRRDate_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles mskPreviousRRRDate.TextChanged
         blnForm61AChanged = True
     End Sub
 
