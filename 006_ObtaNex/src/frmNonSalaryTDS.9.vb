@@ -16,6 +16,7 @@ Partial Public Class frmNonSalaryTDS
         Call CheckDatabaseConnection()
         Call CheckTDSComputationDeductorInfoTable()
         Dim sSql As String
+        Dim OpenReader As System.Data.IDataReader = Nothing
         ' Single quotes in the text values are doubled so they stay inside the SQL literals. Val
         ' turns non-numeric assessee text into 0. The form is always fixed to 26Q.
         sSql = "Select * From TDS_Computation_DeductorInfo  Where AssesseeNo =" & Val(lblAssesseeNo.Text) & " And FY='" & Replace(lblFY.Text, "'", "''") & "' And Form ='26Q'   And ReturnType='" & Replace(cboReturnType.Text, "'", "''") & "' And Quarter ='" & Replace(cboQuarter.Text, "'", "''") & "'"
@@ -25,6 +26,7 @@ Partial Public Class frmNonSalaryTDS
         If blnIsMySql = False Then
             Dim SQLReader As SqlClient.SqlDataReader
             SQLReader = GetReader(sSql)
+            OpenReader = SQLReader
             ' Only the first matching row is used. When no row matches, no field is cleared, so
             ' the controls keep whatever they held before.
             If SQLReader.Read = True Then
@@ -95,6 +97,7 @@ Partial Public Class frmNonSalaryTDS
         Else
             Dim SQLReader As MySqlDataReader
             SQLReader = GetReaderMysql(sSql)
+            OpenReader = SQLReader
             ' Only the first matching row is used. When no row matches, no field is cleared.
             If SQLReader.Read = True Then
                 On Error GoTo Err_Handler
@@ -181,6 +184,7 @@ Last_Line:
         Exit Sub
 Err_Handler:
         MsgBox("Error at frmNonSalaryTDS : LoadDeductorInfo " & vbCrLf & Err.Description, vbInformation)
+        If OpenReader IsNot Nothing AndAlso Not OpenReader.IsClosed Then OpenReader.Close()
         ' Resuming at Last_Line means the previous-acknowledgement fallback still runs after a
         ' load error. This lets a return with no saved row, or a partly loaded row, still get a
         ' previous acknowledgement number.
