@@ -24,11 +24,13 @@ Partial Public Class frm140_NonSalaryTDS
         Dim SqlStr As String = "Select * From TDSComputationDeductorInfoTY  Where AssesseeNo =" & Val(lblAssesseeNo.Text) & " And FY='" & Replace(lblFY.Text, "'", "''") & "' And Form ='140'   And ReturnType='" & Replace(cboReturnType.Text, "'", "''") & "' And Quarter ='" & Replace(cboQuarter.Text, "'", "''") & "'"
 
         Dim PQ As String
+        Dim OpenReader As System.Data.IDataReader = Nothing
 
         ' Both engine branches map the same columns to the same controls, so a column change must
         ' be made in both.
         If blnIsMySql = False Then
             Dim RdrPayment = GetReader(SqlStr)
+            OpenReader = RdrPayment
             If RdrPayment.Read() Then
                 ' .......................Deductor Info
                 txtPAN.Text = IIf(IsDBNull(RdrPayment("PAN")) = True, "", RdrPayment("PAN"))
@@ -91,12 +93,12 @@ Partial Public Class frm140_NonSalaryTDS
                 txtPRPAN.Text = IIf(IsDBNull(RdrPayment("PRPAN")) = True, "", RdrPayment("PRPAN"))
                 On Error GoTo ErrHandler
             End If
-            ' The reader is closed only on this path. An error before this point jumps to the
-            ' handler instead.
+            ' An error before this point jumps to the handler, which closes the reader there.
             RdrPayment.Close()
         Else
 
             Dim RdrPayment = GetReaderMysql(SqlStr)
+            OpenReader = RdrPayment
             If RdrPayment.Read() Then
                 ' .......................Deductor Info
                 txtPAN.Text = IIf(IsDBNull(RdrPayment("PAN")) = True, "", RdrPayment("PAN"))
@@ -191,6 +193,7 @@ ErrHandler:
         ' After the message, control resumes at ExitHandler, so the defaults above are skipped but
         ' the lookup still runs.
         MsgBox("Error at frm140_NonSalaryTDS : LoadDeductorInfo " & vbCrLf & Err.Description, vbInformation)
+        If OpenReader IsNot Nothing AndAlso Not OpenReader.IsClosed Then OpenReader.Close()
         Resume ExitHandler
 
     End Sub
