@@ -316,6 +316,7 @@ Err_Handler:
         Dim strSQL As String
         Dim strField As String
         Dim tableName As String
+        Dim rdrOpen As System.Data.IDataReader = Nothing
         CheckDatabaseConnection()
         CheckTDSNonSalaryTCSTransactionTable("")
         ' Values are read by column name, so the order of this list and the '' literal columns do
@@ -337,6 +338,7 @@ Err_Handler:
         If blnIsMySql = False Then
             Dim reader As SqlClient.SqlDataReader
             reader = GetReader(strSQL)
+            rdrOpen = reader
             If reader.Read Then
                 If cboReturnType.Text = "Revised" Then
                     ' The updation mode is restored only for Revised returns, which are the only
@@ -394,6 +396,7 @@ Err_Handler:
         Else
             Dim reader As MySqlDataReader
             reader = GetReaderMysql(strSQL)
+            rdrOpen = reader
             If reader.Read Then
                 If cboReturnType.Text = "Revised" Then
                     cboUpdationMode.Text = reader("UpdationMode")
@@ -445,6 +448,7 @@ Err_Handler:
 Exit_Handler:
         Exit Sub
 Err_Handler:
+        If rdrOpen IsNot Nothing AndAlso Not rdrOpen.IsClosed Then rdrOpen.Close()
         MsgBox("Error at frm143_NonSalaryTCS : ShowTransaction " & vbCrLf & Err.Description, MsgBoxStyle.Information)
         Resume Exit_Handler
     End Sub
