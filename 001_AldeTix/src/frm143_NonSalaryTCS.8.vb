@@ -80,6 +80,7 @@ Partial Public Class frm143_NonSalaryTCS
         sprEntry_Sheet1.Cells(2, 5).Text = ""
         sprEntry_Sheet1.Cells(3, 5).Text = ""
         sprEntry_Sheet1.Cells(4, 5).Text = ""
+        sprEntry_Sheet1.Cells(6, 5).Text = ""
 
         ' "All" names no single branch, so the branch cell is left blank. A specific branch is
         ' carried into the new transaction.
