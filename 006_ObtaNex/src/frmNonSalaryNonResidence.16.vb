@@ -503,10 +503,10 @@ Partial Public Class frmNonSalaryNonResidence
         txtTDSTotal.Text = ""
 
         For i = 0 To intRowLength.Length - 1
-            ' Only the rows still shown by the filter are summed: column 9 for amount paid and
-            ' column 13 for TDS.
-            txtAmtPaidTotal.Text = Val(txtAmtPaidTotal.Text) + Val(sprTransDetails_Sheet1.Cells(intRowLength(i), 9).Value)
-            txtTDSTotal.Text = Val(txtTDSTotal.Text) + Val(sprTransDetails_Sheet1.Cells(intRowLength(i), 13).Value)
+            ' Only the rows still shown by the filter are summed: column 10 for amount paid and
+            ' column 14 for TDS.
+            txtAmtPaidTotal.Text = Val(txtAmtPaidTotal.Text) + Val(sprTransDetails_Sheet1.Cells(intRowLength(i), 10).Value)
+            txtTDSTotal.Text = Val(txtTDSTotal.Text) + Val(sprTransDetails_Sheet1.Cells(intRowLength(i), 14).Value)
         Next
 
     End Sub
