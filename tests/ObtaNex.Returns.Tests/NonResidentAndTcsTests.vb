@@ -42,6 +42,40 @@ Public Class NonResidentAndTcsTests
         Assert.Equal("120000", CStr(Sql("Select TotalValue From `TDS_NonSalaryTCSTransaction_" & fy & "` Where AssesseeNo=" & no & " And DeducteeName='SCRAP BUYER'")))
     End Sub
 
+    ''' <summary>Clicks a row of the transaction list, as a user picks it.</summary>
+    Private Sub ClickListRow(f As Form, row As Integer)
+        Dim spread = Field(Of FarPoint.Win.Spread.FpSpread)(f, "sprTransDetails")
+        Dim rect = CType(spread.GetType().GetMethod("CellRect", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(spread, New Object() {row, 2}), Drawing.Rectangle)
+        GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(spread, New Object() {New MouseEventArgs(MouseButtons.Left, 1, rect.X + 3, rect.Y + 3, 0)})
+    End Sub
+
+    <Fact>
+    Public Sub Form27EQ_EntryClearedAfterViewingARow_DoesNotKeepThePermanentEstablishment()
+        Dim no = NewAssessee()
+        Ui.Messages.Clear()
+        Dim fy = SaveAndReload("lbl27EQ1_Click", "frmNonSalaryTCS", "FOREIGN BUYER",
+                               New Dictionary(Of Integer(), Object) From {{{3, 1}, "Scrap"}, {{4, 5}, "AAACF4321F"}, {{4, 1}, 120000}, {{5, 1}, 100000}, {{3, 3}, 1000}, {{6, 5}, "Y"}})
+        Dim f = OpenForm("frmNonSalaryTCS")
+        ' The saved row is viewed, the entry cleared (F7) and a new collection typed and saved.
+        Ui.Run(Sub()
+                   ClickListRow(f, 0)
+                   Click(f, "btnF7_Click")
+                   Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprEntry_Sheet1")
+                   sheet.Cells(2, 1).Value = "LOCAL BUYER"
+                   sheet.Cells(3, 1).Value = "Scrap"
+                   sheet.Cells(4, 5).Value = "AAACL4321L"
+                   sheet.Cells(4, 1).Value = 60000
+                   sheet.Cells(5, 1).Value = 50000
+                   sheet.Cells(3, 3).Value = 500
+                   Click(f, "btnF5_Click")
+               End Sub)
+        Assert.Equal("Y", CStr(Sql("Select IsPermanentEstIndia From `TDS_NonSalaryTCSTransaction_" & fy & "` Where AssesseeNo=" & no & " And DeducteeName='FOREIGN BUYER'")))
+        Assert.Equal(1L, CLng(Sql("Select Count(*) From `TDS_NonSalaryTCSTransaction_" & fy & "` Where AssesseeNo=" & no & " And DeducteeName='LOCAL BUYER'")))
+        Assert.Equal("", Convert.ToString(Sql("Select IsPermanentEstIndia From `TDS_NonSalaryTCSTransaction_" & fy & "` Where AssesseeNo=" & no & " And DeducteeName='LOCAL BUYER'")))
+        Assert.Empty(Ui.Messages)
+        Ui.Run(Sub() f.Close())
+    End Sub
+
     <Fact>
     Public Sub Form27Q_OffshoreFundIncomeToAnIndividual_RateIncludesTheCess()
         NewAssessee()
