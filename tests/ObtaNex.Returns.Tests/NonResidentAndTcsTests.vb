@@ -77,6 +77,28 @@ Public Class NonResidentAndTcsTests
     End Sub
 
     <Fact>
+    Public Sub Form27EQ_ChallanForASelectionWithAPaidRow_LeavesItWithItsChallan()
+        Dim no = NewAssessee()
+        Ui.Messages.Clear()
+        Dim fy = SaveAndReload("lbl27EQ1_Click", "frmNonSalaryTCS", "SCRAP BUYER",
+                               New Dictionary(Of Integer(), Object) From {{{3, 1}, "Scrap"}, {{4, 5}, "AAACS4321S"}, {{4, 1}, 120000}, {{5, 1}, 100000}, {{3, 3}, 1000}})
+        Dim f = OpenForm("frmNonSalaryTCS")
+        Dim table = "`TDS_NonSalaryTCSTransaction_" & fy & "`"
+        LeavingInputBoxes(Sub() Click(f, "PrepareChallanForAllRecordToolStripMenuItem_Click"))
+        Dim paid = CLng(Sql("Select TagedChallanID From " & table & " Where AssesseeNo=" & no))
+        Assert.True(paid > 0, "no challan; messages: " & String.Join(" | ", Ui.Messages))
+        ' The paid row is clicked in the transaction list and a challan prepared for the selection
+        ' (the warnings answered Yes: a nil challan).
+        LeavingInputBoxes(Sub()
+                              ClickListRow(f, 0)
+                              Click(f, "PrepareChallanForSelectedRecordToolStripMenuItem_Click")
+                          End Sub)
+        Assert.Equal(2L, CLng(Sql("Select Count(*) From TDS_ComputationChallan Where AssesseeNo=" & no)))
+        Assert.Equal(paid, CLng(Sql("Select TagedChallanID From " & table & " Where AssesseeNo=" & no)))
+        Ui.Run(Sub() f.Close())
+    End Sub
+
+    <Fact>
     Public Sub Form27Q_OffshoreFundIncomeToAnIndividual_RateIncludesTheCess()
         NewAssessee()
         Ui.Messages.Clear()
