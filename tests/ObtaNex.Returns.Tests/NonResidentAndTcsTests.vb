@@ -128,6 +128,47 @@ Public Class NonResidentAndTcsTests
         Ui.Run(Sub() f.Close())
     End Sub
 
+    ''' <summary>Picks an item in the entry grid's list at the cell, as a user does (the list opened, the item chosen).</summary>
+    Private Shared Sub Pick(f As Form, row As Integer, column As Integer, item As String)
+        Dim spread = Field(Of FarPoint.Win.Spread.FpSpread)(f, "sprEntry")
+        spread.Focus()
+        Field(Of FarPoint.Win.Spread.SheetView)(f, "sprEntry_Sheet1").SetActiveCell(row, column)
+        spread.GetType().GetMethod("StartEditing", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(spread, New Object() {Nothing})
+        Dim combo = spread.Controls.OfType(Of ComboBox)().Single()
+        combo.SelectedIndex = combo.Items.IndexOf(item)
+    End Sub
+
+    <Fact>
+    Public Sub Form27EQ_RoundedSplitOfANonResident_CessMakesUpTheWholeRupeeCollection()
+        NewAssessee()
+        Ui.Messages.Clear()
+        Dim kept = GlobalValue("blnRoundTDS")
+        SetGlobal("blnRoundTDS", True)
+        Try
+            Ui.Run(Sub() Click(List(), "lbl27EQ1_Click"))
+            Dim f = OpenForm("frmNonSalaryTCS")
+            Dim fy = Ui.Run(Function() Field(Of Control)(f, "lblFY").Text)
+            Dim split = Ui.Run(Function()
+                                   Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprEntry_Sheet1")
+                                   sheet.Cells(2, 1).Value = "OVERSEAS BUYER"
+                                   sheet.Cells(0, 1).Value = "20/06/" & fy.Substring(0, 4)
+                                   sheet.Cells(1, 1).Value = "20/06/" & fy.Substring(0, 4)
+                                   sheet.Cells(4, 5).Value = "AAAPB1234B"
+                                   sheet.Cells(3, 5).Value = "Non-Resident"
+                                   sheet.Cells(5, 1).Value = 1250
+                                   Pick(f, 3, 1, "Alcoholic licquor for human consumption")
+                                   Return {Val(sheet.Cells(6, 1).Value), Val(sheet.Cells(0, 5).Value), Val(sheet.Cells(3, 3).Value), Val(sheet.Cells(5, 3).Value)}
+                               End Function)
+            ' 1250 at 1.04% (1 with the 4% cess) is 13 whole rupees: the base 12.5 rounds to 12, its
+            ' cess 0.48 to 0, and the cess makes up the rupee short.
+            Assert.Equal({1.04, 13.0, 12.0, 1.0}, split)
+            Assert.Empty(Ui.Messages)
+            Ui.Run(Sub() f.Close())
+        Finally
+            SetGlobal("blnRoundTDS", kept)
+        End Try
+    End Sub
+
     ''' <summary>Opens 27Q, types the amount and picks the sportsman nature in the grid's list; returns the split (base, surcharge, cess) and the total.</summary>
     Private Function RoundedSplit(amount As Integer) As Double()
         Ui.Run(Sub() Click(List(), "lbl27Q1_Click"))
@@ -140,12 +181,7 @@ Public Class NonResidentAndTcsTests
                                sheet.Cells(1, 1).Value = "20/06/" & fy.Substring(0, 4)
                                sheet.Cells(3, 5).Value = "AAAPT1234T"
                                sheet.Cells(5, 1).Value = amount
-                               Dim spread = Field(Of FarPoint.Win.Spread.FpSpread)(f, "sprEntry")
-                               spread.Focus()
-                               sheet.SetActiveCell(3, 1)
-                               spread.GetType().GetMethod("StartEditing", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(spread, New Object() {Nothing})
-                               Dim combo = spread.Controls.OfType(Of ComboBox)().Single()
-                               combo.SelectedIndex = combo.Items.IndexOf("Payment to a non-resident foreign citizen sportsman/entertainer or non-resident sports association")
+                               Pick(f, 3, 1, "Payment to a non-resident foreign citizen sportsman/entertainer or non-resident sports association")
                                Return {3, 4, 5, 6}.Select(Function(r) Val(sheet.Cells(r, 3).Value)).ToArray()
                            End Function)
         Ui.Run(Sub() f.Close())
