@@ -206,4 +206,34 @@ Public Class NonResidentAndTcsTests
         End Try
         Assert.Empty(Ui.Messages)
     End Sub
+
+    <Fact>
+    Public Sub Form27EQ_OverseasTourPackageInTheReducedRateWindow_KeepsItsRateWhenThePartyIsPicked()
+        NewAssessee()
+        Ui.Messages.Clear()
+        Ui.Run(Sub() Click(List(), "lbl27EQ1_Click"))
+        Dim f = OpenForm("frmNonSalaryTCS")
+        Dim rates = Ui.Run(Function()
+                               ' The party added through the form's Add New Deductee panel.
+                               Click(f, "AddNewDeducteeToolStripMenuItem_Click")
+                               Field(Of Control)(f, "txtName").Text = "TOUR BUYER"
+                               Field(Of Control)(f, "txtDeducteePAN").Text = "AAAPT1234T"
+                               Click(f, "btnSaveDeductee_Click")
+                               Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprEntry_Sheet1")
+                               sheet.Cells(0, 1).Value = "20/06/2020"
+                               sheet.Cells(1, 1).Value = "20/06/2020"
+                               sheet.Cells(5, 1).Value = 200000
+                               Pick(f, 3, 1, "Collection at source for purchase of overseas tour program package. ")
+                               Dim byCode = Val(sheet.Cells(6, 1).Value)
+                               Pick(f, 2, 1, "TOUR BUYER")
+                               Return {byCode, Val(sheet.Cells(6, 1).Value)}
+                           End Function)
+        ' The overseas tour package (6CO) is left out of the 75% rate of 14/05/2020 to 31/03/2021,
+        ' whichever cell is picked last.
+        Assert.Equal({5.0, 5.0}, rates)
+        Assert.Empty(Ui.Messages)
+        Ui.Run(Sub() f.Close())
+        Assert.Empty(Ui.Messages)
+        Ui.Run(Sub() f.Close())
+    End Sub
 End Class
