@@ -963,9 +963,9 @@ Partial Public Class frmNonSalaryTCS
             If Not blnIsMySql Then
                 If IsDate(mskPeriodFrom.Text) And IsDate(mskPeriodTo.Text) Then
                     SQLstr = SQLstr & " And Convert(smalldatetime,PaymentDate,103)>= Convert(smalldatetime,'" & mskPeriodFrom.Text & "',103)  And Convert(smalldatetime,PaymentDate,103) <=Convert(smalldatetime,'" & mskPeriodTo.Text & "',103)"
-                Else
-                    SQLstr = SQLstr & " And str_to_date(PaymentDate,'%d/%m/%YYYY')>= str_to_date('" & mskPeriodFrom.Text & "','%d/%m/%YYYY')  And str_to_date(PaymentDate,'%d/%m/%YYYY') <=str_to_date('" & mskPeriodTo.Text & "','%d/%m/%YYYY')"
                 End If
+            ElseIf IsDate(mskPeriodFrom.Text) And IsDate(mskPeriodTo.Text) Then
+                SQLstr = SQLstr & " And str_to_date(PaymentDate,'%d/%m/%YYYY')>= str_to_date('" & mskPeriodFrom.Text & "','%d/%m/%YYYY')  And str_to_date(PaymentDate,'%d/%m/%YYYY') <=str_to_date('" & mskPeriodTo.Text & "','%d/%m/%YYYY')"
             End If
         End If
         SQLstr = SQLstr & " Order By ID"
