@@ -10,6 +10,7 @@ Partial Public Class frmNonSalaryTCS
         Dim TmpDS As New DataTable
         Dim TmpSQL As String
         Dim TmpDR As DataRow
+        Dim blnDeleted As Boolean = False
 
         CheckDatabaseConnection()
         Call CheckTDSComputationDeductorInfoTable()
@@ -22,7 +23,8 @@ Partial Public Class frmNonSalaryTCS
         & " Form ='27EQ'  " _
         & " And ReturnType='" & Replace(cboReturnType.Text, "'", "''") & "' And " _
         & " Quarter ='" & Replace(cboQuarter.Text, "'", "''") & "'"
-        Call RunSql(TmpSQL)
+        Dim TmpOld As DataTable = GetTable(Replace(TmpSQL, "Delete From", "Select * From"))
+        blnDeleted = RunSql(TmpSQL)
 
         ' This uses the same filter as the delete above, so it returns no rows. It only gives the
         ' table its columns and supplies the query that UpdateDataSet writes back through.
@@ -100,13 +102,27 @@ Partial Public Class frmNonSalaryTCS
         TmpDR.Item("PreviousReceiptNo") = txtPreviousReceiptNo.Text
         TmpDR.Item("ConsolidateHashCode") = txtConsolidateHash.Text
         TmpDS.Rows.Add(TmpDR)
-        Call UpdateDataSet(TmpSQL, TmpDS)
+        ' If the new row cannot be written, or an error is raised after the delete, the rows read
+        ' before the delete are written back.
+        If UpdateDataSet(TmpSQL, TmpDS) = False And blnDeleted = True Then Call RestoreDeductorRows(TmpSQL, TmpOld)
+        blnDeleted = False
 
 ExitProc:
         Exit Sub
 ER:
         MsgBox("Error at frmNonSalaryTCS : SaveDeductorInfo " & vbNewLine & Err.Description, MsgBoxStyle.Information)
+        If blnDeleted = True Then Call RestoreDeductorRows(TmpSQL, TmpOld)
         Resume ExitProc
+    End Sub
+    Private Sub RestoreDeductorRows(ByVal TmpSQL As String, ByVal TmpOld As DataTable)
+        Try
+            For Each TmpOldRow As DataRow In TmpOld.Rows
+                TmpOldRow.SetAdded()
+            Next
+            Call UpdateDataSet(TmpSQL, TmpOld)
+        Catch ex As Exception
+            MsgBox("Error at frmNonSalaryTCS : RestoreDeductorRows " & vbNewLine & ex.Message, MsgBoxStyle.Information)
+        End Try
     End Sub
 
 
