@@ -6,7 +6,8 @@ Partial Public Class frmNonSalaryNonResidence
 
     ''' <summary>
     ''' Replaces the deductor record for the current key with the values on screen. The delete and
-    ''' the later write are separate calls, so if the write fails, no row is left for that key.
+    ''' the later write are separate calls, so if the write fails, the rows read before the delete
+    ''' are written back.
     ''' </summary>
     Private Sub SaveDeductorInfo()
         Dim RS As New DataTable
@@ -18,6 +19,7 @@ Partial Public Class frmNonSalaryNonResidence
         ' invariant culture keeps a decimal comma out of the SQL. Deleting first means only one
         ' row is kept for each assessee, year, "27Q", return type and quarter.
         strSQL = "Delete From TDS_Computation_DeductorInfo  Where AssesseeNo =" & Val(lblAssesseeNo.Text).ToString(Globalization.CultureInfo.InvariantCulture) & " And FY='" & QuoteSqlText(lblFY.Text) & "' And Form ='27Q'   And ReturnType='" & QuoteSqlText(cboReturnType.Text) & "' And Quarter ='" & QuoteSqlText(cboQuarter.Text) & "'"
+        Dim dtOld As DataTable = Connect.GetTable(Replace(strSQL, "Delete From", "Select * From"))
         Call Connect.RunSql(strSQL)
         ' This uses the same filter as the delete, so the table comes back empty and is used only
         ' for its columns. The same query text is handed to UpdateDataSet at the end.
@@ -92,7 +94,12 @@ Partial Public Class frmNonSalaryNonResidence
         oRow("PreviousReceiptNo") = txtPreviousReceiptNo.Text
         oRow("ConsolidateHashCode") = txtConsolidateHash.Text
         RS.Rows.Add(oRow)
-        Connect.UpdateDataSet(strSQL, RS)
+        If Connect.UpdateDataSet(strSQL, RS) = False Then
+            For Each drOld As DataRow In dtOld.Rows
+                drOld.SetAdded()
+            Next
+            Connect.UpdateDataSet(strSQL, dtOld)
+        End If
     End Sub
 
     ''' <summary>
