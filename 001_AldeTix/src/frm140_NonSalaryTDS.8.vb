@@ -15,6 +15,7 @@ Partial Public Class frm140_NonSalaryTDS
         ' Text values have single quotes doubled and the assessee number goes through Val, so the
         ' same key strings are reused for the delete and the select below.
         Dim strSql As String = "Delete From TDSComputationDeductorInfoTY  Where AssesseeNo =" & Val(lblAssesseeNo.Text) & " And FY='" & lblFY.Text.Replace("'", "''") & "' And Form ='140'   And ReturnType='" & cboReturnType.Text.Replace("'", "''") & "' And Quarter ='" & cboQuarter.Text.Replace("'", "''") & "'"
+        Dim dtOld As DataTable = Connect.GetTable(Replace(strSql, "Delete From", "Select * From"))
         Connect.RunSql(strSql)
         ' Runs after the delete, so it matches no rows and only supplies the column layout that
         ' NewRow and UpdateDataSet need.
@@ -71,7 +72,13 @@ Partial Public Class frm140_NonSalaryTDS
         dr("ConsolidateHashCode") = txtConsolidateHash.Text
         ' The row is new, so UpdateDataSet has to insert it.
         dt.Rows.Add(dr)
-        Connect.UpdateDataSet(strSql, dt)
+        ' If it cannot be written, the rows read before the delete are written back.
+        If Connect.UpdateDataSet(strSql, dt) = False Then
+            For Each drOld As DataRow In dtOld.Rows
+                drOld.SetAdded()
+            Next
+            Connect.UpdateDataSet(strSql, dtOld)
+        End If
     End Sub
 
     ''' <summary>
