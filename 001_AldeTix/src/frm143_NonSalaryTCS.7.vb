@@ -44,6 +44,7 @@ Partial Public Class frm143_NonSalaryTCS
                  " And FY='" & Replace(lblFY.Text, "'", "''") & "' And Form ='" & "143" & "' " & _
                  "  And ReturnType='" & Replace(cboReturnType.Text, "'", "''") & "'" & _
                  " And Quarter ='" & Replace(cboQuarter.Text, "'", "''") & "'"
+        Dim tblOld As DataTable = GetTable(Replace(strSQL, "Delete From", "Select * From"))
         RunSql(strSQL)
 
         strSQL = "Select * From TDSComputationDeductorInfoTY" & _
@@ -104,7 +105,13 @@ Partial Public Class frm143_NonSalaryTCS
         rowMain("PreviousReceiptNo") = txtPreviousReceiptNo.Text
         rowMain("ConsolidateHashCode") = txtConsolidateHash.Text
         tblEntry.Rows.Add(rowMain)
-        UpdateDataSet(strSQL, tblEntry)
+        ' If the new row cannot be written, the rows read before the delete are written back.
+        If UpdateDataSet(strSQL, tblEntry) = False Then
+            For Each rowOld As DataRow In tblOld.Rows
+                rowOld.SetAdded()
+            Next
+            UpdateDataSet(strSQL, tblOld)
+        End If
 
 Exit_Handler:
         Exit Sub
