@@ -25,6 +25,7 @@ Partial Public Class frm144_NonSalaryNonResidence
         strsql = "Delete From TDSComputationDeductorInfoTY " & _
                  " Where AssesseeNo =" & Val(lblAssesseeNo.Text) & " And FY='" & lblFY.Text.Replace("'", "''") & "' And Form ='144' " & _
                  "  And ReturnType='" & cboReturnType.Text.Replace("'", "''") & "' And Quarter ='" & cboQuarter.Text.Replace("'", "''") & "'"
+        Dim dtOld As DataTable = Connect.GetTable(Replace(strsql, "Delete From", "Select * From"))
         Connect.RunSql(strsql)
 
 
@@ -91,7 +92,13 @@ Partial Public Class frm144_NonSalaryNonResidence
         myrow("ConsolidateHashCode") = txtConsolidateHash.Text
 
         dt.Rows.Add(myrow)
-        Connect.UpdateDataSet(strsql, dt)
+        ' If the new row cannot be written, the rows read before the delete are written back.
+        If Connect.UpdateDataSet(strsql, dt) = False Then
+            For Each drOld As DataRow In dtOld.Rows
+                drOld.SetAdded()
+            Next
+            Connect.UpdateDataSet(strsql, dtOld)
+        End If
 
     End Sub
     ''' <summary>
