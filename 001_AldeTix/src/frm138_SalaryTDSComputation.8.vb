@@ -142,6 +142,7 @@ Partial Public Class frm138_SalaryTDSComputation
         & " Where AssesseeNo =" & lblAssesseeNo.Text & " And FY='" & SqlLiteral(lblFY.Text) & "' And Form ='" & "138" & "'  " _
         & " And ReturnType='" & SqlLiteral(cboReturnType.Text) & "' And Quarter ='" & SqlLiteral(cboQuarter.Text) & "'"
 
+        Dim dtOld As DataTable = GetTable(Replace(strSQL, "Delete From", "Select * From"))
         RunSql(strSQL)
 
         ' This runs right after the delete with the same filter, so it returns no rows. The table
@@ -204,7 +205,13 @@ Partial Public Class frm138_SalaryTDSComputation
         dr1("ConsolidateHashCode") = txtConsolidateHash.Text
 
         dtDeductor.Rows.Add(dr1)
-        UpdateDataSet(strSQL, dtDeductor)
+        ' If the new row cannot be written, the rows read before the delete are written back.
+        If UpdateDataSet(strSQL, dtDeductor) = False Then
+            For Each drOld As DataRow In dtOld.Rows
+                drOld.SetAdded()
+            Next
+            UpdateDataSet(strSQL, dtOld)
+        End If
 
     End Sub
 
