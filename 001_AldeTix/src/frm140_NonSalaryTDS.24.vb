@@ -194,9 +194,10 @@ Partial Public Class frm140_NonSalaryTDS
                     ' but the grid is still reloaded and the message still shows.
                     SelectedRecord = System.Text.RegularExpressions.Regex.Replace(SelectedRecord, "[^0-9., -]", "")
                     If SelectedRecord <> "" Then
-                        ' The two branches differ only in identifier quoting: brackets when
-                        ' blnIsMySql is False, backticks otherwise. The transaction table name
-                        ' carries strTaxYear.
+                        ' The two branches differ in identifier quoting: brackets when
+                        ' blnIsMySql is False, backticks otherwise. MySQL has no UPDATE ... FROM,
+                        ' so its branch names both tables. The transaction table name carries
+                        ' strTaxYear.
                         If blnIsMySql = False Then
                             strSql = "Update [TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "]"
                             strSql = strSql & " Set [TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "].PAN =TDS_DeducteeDetails.PAN ,"
@@ -209,9 +210,9 @@ Partial Public Class frm140_NonSalaryTDS
                             strSql = strSql & " And TDS_DeducteeDetails.FormNo ='26Q'   And [TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "].AssesseeNo =" & Val(lblAssesseeNo.Text) & " And [TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "].ID IN(" & SelectedRecord & ")"
 
                         Else
-                            strSql = "Update `TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "`"
+                            strSql = "Update `TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "`, TDS_DeducteeDetails"
                             strSql = strSql & " Set `TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "`.PAN =TDS_DeducteeDetails.PAN ,"
-                            strSql = strSql & "`TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "`.DeducteeStatus=TDS_DeducteeDetails.Status  From TDS_DeducteeDetails"
+                            strSql = strSql & "`TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "`.DeducteeStatus=TDS_DeducteeDetails.Status "
                             strSql = strSql & " Where `TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "`.DeducteeName = TDS_DeducteeDetails.DeducteeName "
                             strSql = strSql & "  and `TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "`.AssesseeNo = TDS_DeducteeDetails.AssesseeNo  "
                             strSql = strSql & " And TDS_DeducteeDetails.FormNo ='26Q'   And `TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "`.AssesseeNo =" & Val(lblAssesseeNo.Text) & " And `TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "`.ID IN(" & SelectedRecord & ")"
@@ -301,9 +302,9 @@ Partial Public Class frm140_NonSalaryTDS
                         strSql = strSql & " And TDS_DeducteeDetails.FormNo ='26Q'   And [TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "].AssesseeNo =" & Val(lblAssesseeNo.Text) & " And [TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "].ID IN(" & SelectedRecord & ")"
 
                     Else
-                        strSql = "Update `TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "`"
+                        strSql = "Update `TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "`, TDS_DeducteeDetails"
                         strSql = strSql & " Set `TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "`.PAN =TDS_DeducteeDetails.PAN ,"
-                        strSql = strSql & "`TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "`.DeducteeStatus=TDS_DeducteeDetails.Status  From TDS_DeducteeDetails"
+                        strSql = strSql & "`TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "`.DeducteeStatus=TDS_DeducteeDetails.Status "
                         strSql = strSql & " Where `TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "`.DeducteeName = TDS_DeducteeDetails.DeducteeName "
                         strSql = strSql & "  and `TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "`.AssesseeNo = TDS_DeducteeDetails.AssesseeNo  "
                         strSql = strSql & " And TDS_DeducteeDetails.FormNo ='26Q'   And `TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "`.AssesseeNo =" & Val(lblAssesseeNo.Text) & " And `TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "`.ID IN(" & SelectedRecord & ")"
