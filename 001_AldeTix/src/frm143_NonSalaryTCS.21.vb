@@ -627,10 +627,10 @@ errHandler:
                         ' Copies PAN and Status from the master row whose DeducteeName and
                         ' AssesseeNo match and whose FormNo is 27EQ. Selected rows with no name
                         ' match in the master keep their current values.
-                        strUpdateQry = "Update " & strTxnTbl & " Set " & _
+                        strUpdateQry = "Update " & strTxnTbl & If(GalreRen_TDS.blnIsMySql, ", " & strRecTbl, "") & " Set " & _
                               "" & strTxnTbl & ".PAN =" & strRecTbl & ".PAN ,".ToString & _
                               "" & strTxnTbl & ".DeducteeStatus=" & strRecTbl & ".Status  " & _
-                              "From " & strRecTbl & _
+                              If(GalreRen_TDS.blnIsMySql, "", "From " & strRecTbl) & _
                               " Where " & _
                               "" & strTxnTbl & ".DeducteeName = " & strRecTbl & ".DeducteeName  " & _
                               " and " & strTxnTbl & ".AssesseeNo = " & strRecTbl & ".AssesseeNo  " & _
@@ -642,7 +642,7 @@ errHandler:
                 End If
 
                 LoadAllTransaction(False)
-                MsgBox("PAN and Status Updated for the selected records from Deductee Master")
+                If strSelID <> "" Then MsgBox("PAN and Status Updated for the selected records from Deductee Master")
             End If
         End If
 
