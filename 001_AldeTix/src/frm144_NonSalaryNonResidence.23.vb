@@ -358,9 +358,9 @@ err_Renamed:
                     End If
                     Dim strDeducteeMaster As String = "TDS_DeducteeDetails"
 
-                    strSqlUnSalaryUpdate = "Update " & strTransTable & " Set " & strTransTable & ".PAN =" & strDeducteeMaster & ".PAN ,"
+                    strSqlUnSalaryUpdate = "Update " & strTransTable & If(TaxPro_TDS.blnIsMySql, ", " & strDeducteeMaster, "") & " Set " & strTransTable & ".PAN =" & strDeducteeMaster & ".PAN ,"
                     strSqlUnSalaryUpdate = strSqlUnSalaryUpdate & strTransTable & ".DeducteeStatus=" & strDeducteeMaster & ".Status  "
-                    strSqlUnSalaryUpdate = strSqlUnSalaryUpdate & "From " & strDeducteeMaster
+                    strSqlUnSalaryUpdate = strSqlUnSalaryUpdate & If(TaxPro_TDS.blnIsMySql, "", "From " & strDeducteeMaster)
                     strSqlUnSalaryUpdate = strSqlUnSalaryUpdate & " Where " & strTransTable & ".DeducteeName = " & strDeducteeMaster & ".DeducteeName   and "
                     strSqlUnSalaryUpdate = strSqlUnSalaryUpdate & strTransTable & ".AssesseeNo = " & strDeducteeMaster & ".AssesseeNo   "
                     strSqlUnSalaryUpdate = strSqlUnSalaryUpdate & "And " & strDeducteeMaster & ".FormNo ='27Q'   And " & strTransTable & ".AssesseeNo =" & lblAssesseeNo.Text
@@ -442,9 +442,9 @@ err_Renamed:
                 End If
                 Dim strDeducteeMaster As String = "TDS_DeducteeDetails"
 
-                strSqlUnSalaryUpdate = "Update " & strTransTable & " Set " & strTransTable & ".PAN =" & strDeducteeMaster & ".PAN ,"
+                strSqlUnSalaryUpdate = "Update " & strTransTable & If(TaxPro_TDS.blnIsMySql, ", " & strDeducteeMaster, "") & " Set " & strTransTable & ".PAN =" & strDeducteeMaster & ".PAN ,"
                 strSqlUnSalaryUpdate = strSqlUnSalaryUpdate & strTransTable & ".DeducteeStatus=" & strDeducteeMaster & ".Status  "
-                strSqlUnSalaryUpdate = strSqlUnSalaryUpdate & "From " & strDeducteeMaster
+                strSqlUnSalaryUpdate = strSqlUnSalaryUpdate & If(TaxPro_TDS.blnIsMySql, "", "From " & strDeducteeMaster)
                 strSqlUnSalaryUpdate = strSqlUnSalaryUpdate & " Where " & strTransTable & ".DeducteeName = " & strDeducteeMaster & ".DeducteeName   and "
                 strSqlUnSalaryUpdate = strSqlUnSalaryUpdate & strTransTable & ".AssesseeNo = " & strDeducteeMaster & ".AssesseeNo   "
                 strSqlUnSalaryUpdate = strSqlUnSalaryUpdate & "And " & strDeducteeMaster & ".FormNo ='27Q'   And " & strTransTable & ".AssesseeNo =" & lblAssesseeNo.Text
