@@ -46,4 +46,23 @@ Public Class NonSalaryTests
         Ui.Run(Sub() Click(f, "btnF9_Click"))
         Assert.Equal({"Your License Version Expired. Contact Bluefield Tax Software Co."}, Ui.Messages)
     End Sub
+
+    ' A first quarter saved as an Original return with its challan, then the Revised return
+    ' chosen: the challan list shows only the Revised return's challans (none yet), with no row
+    ' left over from the Original one.
+    <Fact>
+    Public Sub Form26Q_RevisedReturnListsNoOriginalChallan()
+        NewAssessee()
+        Save26QQuarter()
+        Dim f = OpenForm("frmNonSalaryTDS")
+        Ui.Messages.Clear()
+        Dim shown = Ui.Run(Function()
+                               Dim ch = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprChallan_Sheet1")
+                               Dim before = ch.Cells(0, 13).Text
+                               Field(Of ComboBox)(f, "cboReturnType").SelectedIndex = 1
+                               Return {before, ch.Cells(0, 13).Text, CStr(Field(Of ComboBox)(f, "cboChallanID").Items.Count)}
+                           End Function)
+        Assert.Equal({"00017", "", "2"}, shown)
+        Assert.Empty(Ui.Messages)
+    End Sub
 End Class
