@@ -65,4 +65,37 @@ Public Class NonSalaryTests
         Assert.Equal({"00017", "", "2"}, shown)
         Assert.Empty(Ui.Messages)
     End Sub
+
+    ' A deductee whose PAN was typed wrongly in the return takes the PAN and status kept for
+    ' the same name in the deductee master (MySQL too).
+    <Fact>
+    Public Sub Form26Q_PANAndStatusUpdatedFromDeducteeMaster()
+        Dim no = NewAssessee()
+        Ui.Messages.Clear()
+        Ui.Run(Sub() Click(List(), "lbl26Q1_Click"))
+        Dim f = OpenForm("frmNonSalaryTDS")
+        Dim fy = Ui.Run(Function() Field(Of Control)(f, "lblFY").Text)
+        Ui.Run(Sub()
+                   Click(f, "picMaster_Click")
+                   Field(Of Control)(f, "txtName").Text = "SUPPLIER TWO"
+                   Field(Of Control)(f, "txtDeducteePAN").Text = "AAAPT5678T"
+                   Field(Of ComboBox)(f, "cboDeducteeStatus").SelectedIndex = 0
+                   Click(f, "btnSaveDeductee_Click")
+                   Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprEntry_Sheet1")
+                   sheet.Cells(2, 1).Value = "SUPPLIER TWO"
+                   sheet.Cells(4, 5).Value = "AAAPT1111T"
+                   sheet.Cells(0, 1).Value = "15/05/" & fy.Substring(0, 4)
+                   sheet.Cells(1, 1).Value = "15/05/" & fy.Substring(0, 4)
+                   sheet.Cells(3, 1).Value = "Payment of contractors and sub contractors u/s -194C"
+                   sheet.Cells(4, 1).Value = 50000
+                   sheet.Cells(3, 3).Value = 1000
+                   Click(f, "btnF5_Click")
+                   Click(f, "btnF6_Click")
+                   Click(f, "UpdatePANForToolStripMenuItem_Click")
+               End Sub)
+        Dim status = CStr(Sql("Select Status From TDS_DeducteeDetails Where AssesseeNo=" & no & " And DeducteeName='SUPPLIER TWO'"))
+        Assert.Equal("AAAPT5678T|" & status, CStr(Sql("Select Concat(PAN,'|',IfNull(DeducteeStatus,'')) From `TDS_NonSalaryTDSTransaction_" & fy & "` Where AssesseeNo=" & no & " And DeducteeName='SUPPLIER TWO'")))
+        Assert.Equal({"Do you want to Update PAN and Status as per the Name from Deductee Master for all record for selected criterion.",
+                      "PAN and Status Updated Successfully from Deductee Master."}, Ui.Messages)
+    End Sub
 End Class
