@@ -319,15 +319,15 @@ ErrorHandler:
             ChlnMonthFile = sprChallan_Sheet1.Cells(CINLoop, 11).Text
             ChlnYearFile = sprChallan_Sheet1.Cells(CINLoop, 12).Text
             ChlnTotalFile = sprChallan_Sheet1.Cells(CINLoop, 13).Text
-            ' A non-date value in column 14 makes CDate throw. The handler then stops the whole
-            ' loop: earlier rows keep their marks, later rows are unchecked, and no success is
-            ' reported.
-            ChlnDateFile = CDate(sprChallan_Sheet1.Cells(CINLoop, 14).Text).ToString("ddMMyyyy")
             ChlnTypeI = sprChallan_Sheet1.Cells(CINLoop, 2).Text
 
             ' Only rows whose column 11 starts with "C" are checked. Other rows keep their colour
             ' and mark and are not counted as unmatched.
             If Microsoft.VisualBasic.Left(ChlnMonthFile, 1) = "C" Then
+                ' On a checked row, a non-date value in column 14 makes CDate throw. The handler
+                ' then stops the whole loop: earlier rows keep their marks, later rows are
+                ' unchecked, and no success is reported.
+                ChlnDateFile = CDate(sprChallan_Sheet1.Cells(CINLoop, 14).Text).ToString("ddMMyyyy")
 
                 ' An Original return checks every such row. Any other return type checks only rows
                 ' whose column 2 reads ADD or UPDATE, ignoring case and surrounding spaces.
