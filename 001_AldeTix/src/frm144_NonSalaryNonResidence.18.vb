@@ -284,11 +284,11 @@ Partial Public Class frm144_NonSalaryNonResidence
             strBSRCode = sprChallan_Sheet1.Cells(i, 11).Text
             strContNo = sprChallan_Sheet1.Cells(i, 12).Text
             strDepBank = sprChallan_Sheet1.Cells(i, 13).Text
-            ' A non-date in column 14 raises from CDate, and this method does not catch it. The
-            ' date is compared as ddMMyyyy, so 5 March 2024 becomes "05032024".
-            strDepDate = CDate(sprChallan_Sheet1.Cells(i, 14).Text).ToString("ddMMyyyy")
             strMode = sprChallan_Sheet1.Cells(i, 2).Text
             If Strings.Left(strBSRCode, 1) = "C" Then
+                ' On a checked row, a non-date in column 14 raises from CDate, and this method does
+                ' not catch it. The date is compared as ddMMyyyy, so 5 March 2024 becomes "05032024".
+                strDepDate = CDate(sprChallan_Sheet1.Cells(i, 14).Text).ToString("ddMMyyyy")
                 If (cboReturnType.Text = "Original") Then
                     blnGetMatch = PAN.CheckChallan(frmAssesseeIndex.txtTAN.Text, tblCIN, strContNo, strDepDate, strDepBank, dblBSRCIN)
                     If blnGetMatch Then
