@@ -449,11 +449,11 @@ err_Renamed:
             strBSRCode = sprChallan_Sheet1.Cells(lngI, 11).Text
             strChallanCollNo = sprChallan_Sheet1.Cells(lngI, 12).Text
             strVerificationNo = sprChallan_Sheet1.Cells(lngI, 13).Text
-            ' A date that CDate cannot parse raises an error, which ends the loop. Later rows stay
-            ' unchecked and blnSuccessful stays False.
-            strChallanDate = CDate(sprChallan_Sheet1.Cells(lngI, 14).Text).ToString("ddMMyyyy")
             strType = sprChallan_Sheet1.Cells(lngI, 2).Text
             If Microsoft.VisualBasic.Left(strBSRCode, 1) = "C" Then
+                ' On a checked row, a date that CDate cannot parse raises an error, which ends the
+                ' loop. Later rows stay unchecked and blnSuccessful stays False.
+                strChallanDate = CDate(sprChallan_Sheet1.Cells(lngI, 14).Text).ToString("ddMMyyyy")
                 If (cboReturnType.Text = "Original") Then
                     blnMatch = PAN.CheckChallan(frmAssesseeIndex.txtTAN.Text, chrPath, strChallanCollNo, strChallanDate, strVerificationNo, dblTotalAmount)
                     If blnMatch = True Then
