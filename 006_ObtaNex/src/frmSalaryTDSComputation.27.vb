@@ -187,6 +187,9 @@ L1:
 L0:
         Exit Sub
 L1:
+        ' The streams opened before the failure are closed, so the files are not left locked.
+        If fIn IsNot Nothing Then fIn.Close()
+        If fOut IsNot Nothing Then fOut.Close()
         MsgBox("frmSalaryTDSComputation - GenerateZIPFile :" & vbCrLf & Err.Description)
         Resume L0
     End Sub
