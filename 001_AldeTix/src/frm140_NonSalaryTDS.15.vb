@@ -337,7 +337,7 @@ Err_ReadBatchHeader:
                 For jj As Integer = 0 To FilteredInRow.Length - 1
                     If sprTransDetails_Sheet1.IsAnyCellInRowSelected(FilteredInRow(jj)) Then
                         If strSectionCode = "" Then
-                            strSectionCode = sprTransDetails_Sheet1.Cells(FilteredInRow(jj), 33).Text
+                            strSectionCode = Microsoft.VisualBasic.Left(sprTransDetails_Sheet1.Cells(FilteredInRow(jj), 33).Text, 3)
                             If sprTransDetails_Sheet1.Cells(FilteredInRow(jj), 19).Text = "1" Then 'Company
                                 strMajorHead = "020-Company"
                             Else
