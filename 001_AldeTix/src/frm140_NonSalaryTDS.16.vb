@@ -15,6 +15,10 @@ Partial Public Class frm140_NonSalaryTDS
     ''' </summary>
     Private Sub PrepareChallanForAllRecordToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles PrepareChallanForAllRecordToolStripMenuItem.Click
 
+        If cboQuarter.SelectedIndex = -1 Or cboReturnType.SelectedIndex = -1 Then
+            MsgBox("First Select the Quarter and ReturnType for which you want to Prepare the Challan", MsgBoxStyle.Information)
+            Exit Sub
+        End If
         Call ClearTransaction()
 
         If cboSection.Text = "All" Or cboSection.SelectedIndex = -1 Then
