@@ -25,6 +25,7 @@ Partial Public Class frm143_NonSalaryTCS
         Dim strPrevPan As String = ""
         Dim rsReader As SqlClient.SqlDataReader
         Dim rsReader2 As MySql.Data.MySqlClient.MySqlDataReader
+        Dim drOpen As System.Data.IDataReader = Nothing
         DataGateway.CheckDatabaseConnection()
 
         ' This select is used only for the master table's column layout. New rows are added to dt,
@@ -41,6 +42,7 @@ Partial Public Class frm143_NonSalaryTCS
                   "And PAN NOT IN(  Select Distinct PAN From TDS_DeducteeDetails Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And FormNo='27EQ' And ISNULL(PAN,'') Not IN('','PANAPPLIED','PANNOTAVBL','PANINVALID') ) " &
                   "And ISNULL(PAN,'') Not IN('','PANAPPLIED','PANNOTAVBL','PANINVALID') Order By PAN "
             rsReader = Connect.GetReader(strCriteria)
+            drOpen = rsReader
             Do While rsReader.Read
                 ' The query is Distinct on PAN, name and flag together, so one PAN can come back
                 ' on several rows with different names or flags. Because the rows are ordered by
@@ -114,6 +116,7 @@ Partial Public Class frm143_NonSalaryTCS
                   "And PAN NOT IN(  Select Distinct PAN From TDS_DeducteeDetails Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And FormNo='27EQ' And IFNULL(PAN,'') Not IN('','PANAPPLIED','PANNOTAVBL','PANINVALID') ) " &
                   "And IFNULL(PAN,'') Not IN('','PANAPPLIED','PANNOTAVBL','PANINVALID') Order By PAN "
             rsReader2 = Connect.GetReaderMysql(strCriteria)
+            drOpen = rsReader2
             Do While rsReader2.Read
                 strPan = rsReader2.Item("PAN")
                 If strPan <> strPrevPan Then
@@ -185,6 +188,7 @@ Partial Public Class frm143_NonSalaryTCS
                     "And ISNULL(PAN,'') IN('','PANAPPLIED','PANNOTAVBL','PANINVALID') Order By DeducteeName "
             Dim rsReader1 As SqlClient.SqlDataReader
             rsReader1 = Connect.GetReader(strCriteria)
+            drOpen = rsReader1
             Do While rsReader1.Read
                 strName = IIf(IsDBNull(rsReader1.Item("DeducteeName")), "", rsReader1.Item("DeducteeName"))
                 ' Same first-row-per-key rule as the PAN pass, but keyed on the name and relying
@@ -221,6 +225,7 @@ Partial Public Class frm143_NonSalaryTCS
                     "And IFNULL(PAN,'') IN('','PANAPPLIED','PANNOTAVBL','PANINVALID') Order By DeducteeName "
             Dim rsReader3 As MySql.Data.MySqlClient.MySqlDataReader
             rsReader3 = Connect.GetReaderMysql(strCriteria)
+            drOpen = rsReader3
             Do While rsReader3.Read
                 strName = IIf(IsDBNull(rsReader3.Item("DeducteeName")), "", rsReader3.Item("DeducteeName"))
                 If strName <> strPrevName Then
@@ -295,6 +300,7 @@ Partial Public Class frm143_NonSalaryTCS
 ExitProc:
         Exit Sub
 ProcError:
+        If drOpen IsNot Nothing AndAlso Not drOpen.IsClosed Then drOpen.Close()
         MsgBox("Error at frm143_NonSalaryTCS : AddDeducteeToDeducteeMaster " & vbCrLf & Err.Description, MsgBoxStyle.Information)
         Resume ExitProc
     End Sub
