@@ -87,8 +87,8 @@ Partial Public Class frmNonSalaryTCS
                 Next
             End If
 
-            ' When no row qualifies, the update is skipped. The reload and success message below
-            ' still run.
+            ' When no row qualifies, the update is skipped. The reload below still runs, and the
+            ' success message is shown only when an update ran.
             If strSelect <> "" Then 'Check:1
 
                 Dim tblName As String
@@ -122,7 +122,7 @@ Partial Public Class frmNonSalaryTCS
             LoadAllTransaction(False)
 
             'Msg:    PAN and Status Updated Successfully from Deductee Master.
-            MsgBox("PAN and Status Updated Successfully from Deductee Master.", MsgBoxStyle.OkOnly)
+            If strSelect <> "" Then MsgBox("PAN and Status Updated Successfully from Deductee Master.", MsgBoxStyle.OkOnly)
 
         End If
 
