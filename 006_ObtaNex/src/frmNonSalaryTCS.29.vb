@@ -261,13 +261,14 @@ L1:
         Dim Strline As String
         Dim ar_fields(100) As String
 
-        ' The error text file sits next to the .fvu output. Every "fvu" in the path becomes "txt",
+        ' The error text file sits next to the .fvu output. Only the extension becomes "txt",
         ' so out\abc.fvu becomes out\abc.txt.
-        strErrorFileName = Replace(strOutFilePath, "fvu", "txt")
+        strErrorFileName = Path.ChangeExtension(strOutFilePath, "txt")
         ' Marking needs both an output path and loaded error rows. Otherwise the file is not
         ' opened.
         If strErrorFileName <> "" And sprErrorFile_Sheet1.NonEmptyRowCount > 0 Then
             My_File = File.OpenText(strErrorFileName)
+            Try
             While Not My_File.EndOfStream
                 ' Events are pumped on each line so the form keeps responding while a long file is
                 ' read.
@@ -321,16 +322,20 @@ L1:
                     End Select
                 End If
             End While
+            Finally
+                My_File.Close()
+            End Try
         End If
     End Sub
 
     Private Sub btnValidate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnValidate.Click
         If sprErrorFile_Sheet1.NonEmptyRowCount > 0 Then
             ' Earlier marks are cleared first, so rows that no longer match are not kept in the
-            ' filter. Back colours are not reset here.
+            ' filter. Back colours of cleared rows are reset, so corrected rows lose their pink.
             For clearRow As Int16 = 0 To sprTransDetails_Sheet1.NonEmptyRowCount - 1
                 If sprTransDetails_Sheet1.Cells(clearRow, 39).Text = "Y" Then
                     sprTransDetails_Sheet1.Cells(clearRow, 39).Text = ""
+                    sprTransDetails_Sheet1.Rows(clearRow).BackColor = If(Val(sprTransDetails_Sheet1.Cells(clearRow, 19).Text) = 0, Color.White, Color.PaleGreen)
                 End If
             Next
             checkFVUError()
