@@ -291,6 +291,7 @@ ERR1:
                 ShowDeductorInfo()
                 txtAIN.Focus()
                 int24QDeducteeTotalNumber = int24QDeducteeTotalNumber + 1
+                Exit Sub
             End If
         End If
 
