@@ -98,6 +98,7 @@ Partial Public Class frmSalaryTDSComputation
                 ShowDeductorInfo()
                 txtAIN.Focus()
                 I = I + 1
+                Exit Sub
             End If
         End If
 
