@@ -336,17 +336,16 @@ L1:
         ' A cancelled dialog gives an empty file name, which is still stored as the challan path.
         strCINFileName = ofdChallan.FileName
         strCINFilePath = strCINFileName
-        ' From here on, errors are ignored, so a failed challan copy still lets the certificate
-        ' copy run and shows no message.
-        On Error Resume Next
+        If strCINFilePath = "" Then Exit Sub
+        ' From here on, errors go to L1, which shows the message, so a failed challan copy stops
+        ' the certificate copy that follows.
+        On Error GoTo L1
         Dim strFolderPath As String
         ' Doubled backslashes in the destination are collapsed to single ones before copying.
         CreateObject("Scripting.FileSystemObject").CopyFile(strCINFilePath, Replace(Me.strCopyChallanPath, "\\", "\"))
-        ' Drops the last 20 characters of the challan file path and passes the rest as a prefix.
-        ' The certificate file name is appended to it directly, so the prefix must already end
-        ' with a separator. Under Resume Next, a path shorter than 20 characters does not stop the
-        ' method.
-        strFolderPath = Microsoft.VisualBasic.Left(strCINFilePath, Len(strCINFilePath) - 20)
+        ' The folder of the challan file, whatever the length of its name. The certificate file
+        ' name is appended to it directly, so it ends with a separator.
+        strFolderPath = System.IO.Path.GetDirectoryName(strCINFilePath) & "\"
         Call CopyNSDLCertificate(strFolderPath)
 L0:
         Exit Sub
