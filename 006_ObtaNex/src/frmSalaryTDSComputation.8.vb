@@ -35,8 +35,8 @@ Partial Public Class frmSalaryTDSComputation
         strCINFileName = OpenFileDialog1.FileName
         strCINFilePath = strCINFileName
 
-        ' From here on, errors are ignored with no message. A failed challan copy, or a path
-        ' shorter than 20 characters, still goes on to the certificate step.
+        ' From here on, errors are ignored with no message. A failed challan copy still goes on
+        ' to the certificate step.
         On Error Resume Next
         Dim fso As Object
         fso = CreateObject("Scripting.FileSystemObject")
@@ -44,10 +44,9 @@ Partial Public Class frmSalaryTDSComputation
         fso.CopyFile(strCINFilePath, Replace(strCopyChallanPath, "\\", "\"))
 
         Dim strChallanFolder As String
-        ' Drops the last 20 characters of the chosen path, so the challan file name is taken to be
-        ' exactly 20 characters long. The folder keeps its trailing backslash, e.g. "D:\Out\" plus
-        ' a 20-character name gives "D:\Out\", which the certificate copy needs.
-        strChallanFolder = Strings.Left(strCINFilePath, Len(strCINFilePath) - 20)
+        ' The folder of the chosen path, whatever the length of the file name, with a trailing
+        ' backslash, e.g. "D:\Out\", which the certificate copy needs.
+        strChallanFolder = System.IO.Path.GetDirectoryName(strCINFilePath) & "\"
         CopyNSDLCertificate(strChallanFolder)
 L0:
         Exit Sub
