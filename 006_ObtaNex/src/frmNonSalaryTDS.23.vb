@@ -54,9 +54,9 @@ Partial Public Class frmNonSalaryTDS
             strCompanyInitials = UCase(Mid(My.Forms.frmAssesseeIndex.txtTAN.Text, 3, 3))
         End If
 
-        ' From here on, errors no longer jump to L1; failing steps are skipped and the function
-        ' still returns True.
-        On Error Resume Next
+        ' Errors up to opening the output file still go to L1, so the function returns True only
+        ' once the dialog is confirmed and the file is open.
+        On Error GoTo L1
         myOFD1 = New SaveFileDialog()
         myOFD1.Filter = "Text Files (*.txt)|*.txt"
         myOFD1.FilterIndex = 1
@@ -84,10 +84,9 @@ Partial Public Class frmNonSalaryTDS
         strErrorDirPath = Mid(strFileName, 1, Len(strFileName) - Len(strNameOnly))
         strOutFilePath = Mid(strFileName, 1, Len(strFileName) - Len(strNameOnly))
 
-        ' strOutDirPath drops the default name plus four characters for ".txt". For example,
-        ' "D:\Returns\SRT26Q.txt" (21 chars) minus 6 minus 4 leaves "D:\Returns\". This holds only
-        ' when the saved file keeps the default name and a four-character extension.
-        strOutDirPath = Mid(strFileName, 1, Len(strFileName) - Len(Microsoft.VisualBasic.Left(strCompanyInitials, 3) & strFormNo) - 4)
+        ' strOutDirPath drops the chosen file name with its extension. For example,
+        ' "D:\Returns\SRT26Q.txt" minus "SRT26Q.txt" leaves "D:\Returns\".
+        strOutDirPath = Mid(strFileName, 1, Len(strFileName) - Len(System.IO.Path.GetFileName(strFileName)))
 
         str27APath = strOutDirPath
         ' If the user renamed the file, nothing is replaced and this holds the full file path.
@@ -105,6 +104,7 @@ Partial Public Class frmNonSalaryTDS
 L0:
         Exit Function
 L1:
+        MsgBox("Error at frmNonSalaryTDS : OpenSaveDialog " & vbCrLf & Err.Description, MsgBoxStyle.Information)
         OpenSaveDialog = False
         Resume L0
     End Function
