@@ -124,9 +124,9 @@ ERR1:
         Else
             strChar = UCase(Mid(frmAssesseeIndex.txtTAN.Text, 3, 3))
         End If
-        ' From here errors are ignored, so ERR1 is reached only by failures while building the
-        ' prefix.
-        On Error Resume Next
+        ' Errors up to opening the output file still go to ERR1, so the function returns True only
+        ' once the dialog is confirmed and the file is open.
+        On Error GoTo ERR1
         Dim ObjSave As New SaveFileDialog
         ObjSave.Filter = "Text Files (*.txt)|*.txt"
         ObjSave.FilterIndex = 1
@@ -150,10 +150,9 @@ ERR1:
         strInFilePath = STR1
         strErrorDirPath = Mid(STR1, 1, Len(STR1) - Len(str7))
         strOutFilePath = Mid(STR1, 1, Len(STR1) - Len(str7))
-        ' Removes the default name plus the 4 characters of ".txt", so it assumes the chosen file
-        ' kept the default name. "D:\Returns\SRT24Q1C.txt" has 23 characters; 23 - 8 - 4 = 11
-        ' gives "D:\Returns\".
-        strOutDirPath = Mid(STR1, 1, Len(STR1) - Len(Strings.Left(strChar, 3) & strFormNo) - 4)
+        ' Removes the chosen file name with its extension. "D:\Returns\SRT24Q1C.txt" less
+        ' "SRT24Q1C.txt" gives "D:\Returns\".
+        strOutDirPath = Mid(STR1, 1, Len(STR1) - Len(System.IO.Path.GetFileName(STR1)))
         str27APath = strOutDirPath
         strCopyChallanPath = Replace(strOutFilePath, Strings.Left(strChar, 3) & strFormNo & ".txt", "")
 
@@ -171,6 +170,7 @@ EXIT1:
 
 ERR1:
         OpenSaveDialog = False
+        MsgBox("Error at frmSalaryTDSComputation : OpenSaveDialog " & vbCrLf & Err.Description, MsgBoxStyle.Information)
         Resume EXIT1
     End Function
 
