@@ -158,10 +158,9 @@ L1:
         ' becomes C:\OUT\ABC.zip.
         strZipFilePath = strFVUFilePath.ToUpper.Replace(".FVU", ".zip")
 
-        ' An existing zip is kept as is. The method returns before the timer is disabled and
-        ' before btnF10_Click runs.
+        ' An existing zip is removed so the archive is rebuilt from the current return file.
         If System.IO.File.Exists(strZipFilePath) Then
-            Exit Sub
+            System.IO.File.Delete(strZipFilePath)
         End If
 
         fIn = New FileStream(strOutFilePath, FileMode.Open, FileAccess.Read)
