@@ -143,9 +143,10 @@ Partial Public Class frm140_NonSalaryTDS
             ' must therefore match in upper case.
             strOutputFileName = strOutFilePath.ToUpper.Replace(".FVU", ".zip")
 
-            ' If the zip is already there, nothing is rebuilt. The timer and btnF10_Click are also
-            ' left alone.
-            If System.IO.File.Exists(strOutputFileName) = True Then
+            ' If the zip is already there and not older than the return file, nothing is rebuilt,
+            ' the timer is stopped and btnF10_Click is left alone.
+            If System.IO.File.Exists(strOutputFileName) = True AndAlso System.IO.File.GetLastWriteTime(strOutputFileName) >= System.IO.File.GetLastWriteTime(strOutFilePath) Then
+                timFVUZip.Enabled = False
                 Exit Sub
             Else
                 Dim File As New System.IO.FileStream(strOutFilePath, IO.FileMode.Open, FileAccess.Read)
