@@ -315,9 +315,12 @@ Partial Public Class frm144_NonSalaryNonResidence
             ' swapped for ".zip".
             strInFilePath = strOutFilePath.ToUpper().Replace(".FVU", ".zip")
 
-            ' An existing zip is never rebuilt or overwritten, and in that case the timer is left
-            ' running.
-            If File.Exists(strInFilePath) = True Then Exit Sub
+            ' An existing zip not older than the return file is not rebuilt, and in that case the
+            ' timer is stopped.
+            If File.Exists(strInFilePath) = True AndAlso File.GetLastWriteTime(strInFilePath) >= File.GetLastWriteTime(strOutFilePath) Then
+                timFVUZip.Enabled = False
+                Exit Sub
+            End If
 
             Dim fsInput As New System.IO.FileStream(strOutFilePath, System.IO.FileMode.Open, System.IO.FileAccess.Read)
 
