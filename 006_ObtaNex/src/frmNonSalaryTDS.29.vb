@@ -139,7 +139,7 @@ L1:
     ''' LastChallanDate.
     ''' </summary>
     Private Sub DownLoadCINFileFromChrome()
-        On Error Resume Next
+        On Error GoTo L1
         ' An empty browser setting falls back to Chrome.
         If strWebbrowser = "" Then
             strWebbrowser = "Chrome"   ' Default browser
@@ -167,7 +167,7 @@ L1:
                     If IsDate(sprChallan_Sheet1.Cells(i, 14).Text) = True Then
                         strToDate = CDate(sprChallan_Sheet1.Cells(i, 14).Text)
                         If Counter = 1 Then
-                            strFromDate = LastChallanDate.AddYears(-1).ToString("dd/MM/yyyy")
+                            strFromDate = LastChallanDate.AddYears(-1)
                         End If
                         If CDate(strToDate) > CDate(LastChallanDate) Then
                             LastChallanDate = strToDate
@@ -182,7 +182,7 @@ L1:
                 If IsDate(sprChallan_Sheet1.Cells(i, 14).Text) = True Then
                     strToDate = CDate(sprChallan_Sheet1.Cells(i, 14).Text)
                     If Counter = 1 Then
-                        strFromDate = LastChallanDate.AddYears(-1).ToString("dd/MM/yyyy")
+                        strFromDate = LastChallanDate.AddYears(-1)
                     End If
                     If CDate(strToDate) > CDate(LastChallanDate) Then
                         LastChallanDate = strToDate
@@ -217,6 +217,7 @@ L1:
 L0:
         Exit Sub
 
+L1:
         MsgBox("frmNonSalaryTDS- DownLoadCINFileFromChrome() : " & vbCrLf & Err.Description)
         Resume L0
     End Sub
