@@ -124,7 +124,7 @@ ErrHand:
     End Sub
 
     Private Sub DownLoadCINFileFromChrome()
-        On Error Resume Next
+        On Error GoTo ErrHand
 
         ' Chrome is used when no browser has been chosen yet, and the choice is stored for later
         ' calls.
@@ -163,9 +163,9 @@ ErrHand:
                     If (IsDate(sprChallan_Sheet1.Cells(i, 14).Text)) Then
                         ' Only rows whose column 14 parses as a date take part. The first such row
                         ' resets the start to one year before today.
-                        strtoDt = CDate(sprChallan_Sheet1.Cells(i, 14).Text).ToString("dd/MM/yyyy")
+                        strtoDt = CDate(sprChallan_Sheet1.Cells(i, 14).Text)
                         If un = 1 Then
-                            strFromDt = nowDate.AddYears(-1).ToString("dd/MM/yyyy")
+                            strFromDt = nowDate.AddYears(-1)
 
                         End If
                         ' nowDate moves forward to the latest challan date that falls after today.
@@ -184,9 +184,9 @@ ErrHand:
             Else
 
                 If (IsDate(sprChallan_Sheet1.Cells(i, 14).Text)) Then
-                    strtoDt = CDate(sprChallan_Sheet1.Cells(i, 14).Text).ToString("dd/MM/yyyy")
+                    strtoDt = CDate(sprChallan_Sheet1.Cells(i, 14).Text)
                     If un = 1 Then
-                        strFromDt = nowDate.AddYears(-1).ToString("dd/MM/yyyy")
+                        strFromDt = nowDate.AddYears(-1)
 
                     End If
                     If (DateTime.Compare(strtoDt, nowDate) > 0) Then
@@ -222,8 +222,6 @@ ErrHand:
         mdrive.PerformDropdownselectByValueByName("TAN_TO_DT_MM", Mid(strstToDtUpload, 4, 2))
 
         mdrive.PerformButtonClickByName("TAN_TO_DT_YY")
-        ' Because of Resume Next, this disposal is reached even when an earlier browser step
-        ' fails.
         mdrive.DisposeForDriver(strWebbrowser)
 ExitHere:
         Exit Sub
