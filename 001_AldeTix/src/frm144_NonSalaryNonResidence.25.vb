@@ -57,7 +57,7 @@ Partial Public Class frm144_NonSalaryNonResidence
                         ' The first dated challan resets dtmin to one year before today. Later
                         ' rows only widen dtmin and dtmax.
                         If cnt = 1 Then
-                            dtmin = dtmax.AddYears(-1).ToString("dd/MM/yyyy")
+                            dtmin = dtmax.AddYears(-1)
                         End If
                         If dtCIN > dtmax Then
                             dtmax = dtCIN
@@ -72,7 +72,7 @@ Partial Public Class frm144_NonSalaryNonResidence
                 If IsDate(sprChallan_Sheet1.Cells(intRow, 14).Text) = True Then
                     dtCIN = CDate(sprChallan_Sheet1.Cells(intRow, 14).Text)
                     If cnt = 1 Then
-                        dtmin = dtmax.AddYears(-1).ToString("dd/MM/yyyy")
+                        dtmin = dtmax.AddYears(-1)
                     End If
                     If dtCIN > dtmax Then
                         dtmax = dtCIN
