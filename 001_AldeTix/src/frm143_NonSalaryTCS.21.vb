@@ -268,7 +268,7 @@ ErrHandle:
                         ' today and msToday stays at today. Later rows can only push the end date
                         ' beyond today, never before it.
                         If m = 1 Then
-                            msFrom = msToday.AddYears(-1).ToString("dd/MM/yyyy")
+                            msFrom = msToday.AddYears(-1)
                         End If
 
                         If myDate > msToday Then
