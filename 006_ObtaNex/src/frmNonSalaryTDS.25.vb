@@ -160,9 +160,9 @@ L1:
     ''' the TAN and a date range, and enables the download element for the user to press.
     ''' </summary>
     Private Sub DownLoadCINFileIE()
-        ' Every failing step is skipped and the next one still runs, so a missing page element
-        ' leaves its field unfilled without any message.
-        On Error Resume Next
+        ' A failing step, such as a missing page element, stops the download and reports the
+        ' error.
+        On Error GoTo L1
         WebBrowser1 = New SHDocVw.InternetExplorerClass()
         WebBrowser1.Left = 0
         WebBrowser1.Top = 0
@@ -254,6 +254,7 @@ L1:
         WebBrowser1.Document.getElementById("DOWLOADFILE").disabled = False
 L0:
         Exit Sub
+L1:
         MsgBox("frmNonSalaryTTDS- DownLoadCINFileIE() : " & vbCrLf & Err.Description, MsgBoxStyle.OkOnly)
         Resume L0
     End Sub
