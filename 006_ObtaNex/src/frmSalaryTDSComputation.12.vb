@@ -120,7 +120,7 @@ Partial Public Class frmSalaryTDSComputation
     End Sub
 
     Private Sub DownLoadCINFileIE()
-        On Error Resume Next
+        On Error GoTo ErrHand1
 
         Dim Explorer As New SHDocVw.InternetExplorer
         Dim vURL As String
