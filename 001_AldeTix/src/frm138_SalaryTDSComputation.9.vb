@@ -360,11 +360,10 @@ Partial Public Class frm138_SalaryTDSComputation
 
 
     ''' <summary>
-    ''' Errors anywhere in this routine are ignored under On Error Resume Next, and execution
-    ''' continues with the next statement.
+    ''' An error anywhere in this routine stops it and is reported.
     ''' </summary>
     Private Sub DownLoadCINFileIE()
-        On Error Resume Next
+        On Error GoTo ErrHandler
         Dim IE As New SHDocVw.InternetExplorerClass
         With IE
             .Left = 0
@@ -467,6 +466,7 @@ Partial Public Class frm138_SalaryTDSComputation
         End With
 ExitSub:
         Exit Sub
+ErrHandler:
         [MsgBox]("frm138_SalaryTDSComputation- DownLoadCINFileIE() : " & vbNewLine & Err.Description)
         Resume ExitSub
     End Sub
