@@ -194,9 +194,9 @@ ErrHandle:
     ''' download.
     ''' </summary>
     Private Sub DownLoadCINFileIE()
-        ' With Resume Next, a step that fails, such as a field missing from the page, is passed
-        ' over and the remaining fields are still filled.
-        On Error Resume Next
+        ' A step that fails, such as a field missing from the page, stops the download and
+        ' reports the error.
+        On Error GoTo ErrHandle
         Dim ieApp As New InternetExplorer
         Dim strURL As String
 
