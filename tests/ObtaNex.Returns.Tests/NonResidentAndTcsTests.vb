@@ -99,6 +99,39 @@ Public Class NonResidentAndTcsTests
     End Sub
 
     <Fact>
+    Public Sub Form27EQ_Revised_PANFromMasterWithNoRowToAdd_DoesNotClaimAnUpdate()
+        NewAssessee()
+        Ui.Run(Sub() Click(List(), "lbl27EQ1_Click"))
+        Dim f = OpenForm("frmNonSalaryTCS")
+        Dim fy = Ui.Run(Function() Field(Of Control)(f, "lblFY").Text)
+        Ui.Messages.Clear()
+        ' A revised row entered as an update, not an addition: the update from the master takes
+        ' only added rows, so nothing is updated.
+        Dim listed = Ui.Run(Function()
+                                Field(Of ComboBox)(f, "cboReturnType").Text = "Revised"
+                                Field(Of ComboBox)(f, "cboUpdationMode").Text = "Update"
+                                Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprEntry_Sheet1")
+                                sheet.Cells(2, 1).Value = "SCRAP BUYER"
+                                sheet.Cells(0, 1).Value = "20/06/" & fy.Substring(0, 4)
+                                sheet.Cells(1, 1).Value = "20/06/" & fy.Substring(0, 4)
+                                sheet.Cells(3, 1).Value = "Scrap"
+                                sheet.Cells(4, 5).Value = "AAACS4321S"
+                                sheet.Cells(4, 1).Value = 120000
+                                sheet.Cells(5, 1).Value = 100000
+                                sheet.Cells(3, 3).Value = 1000
+                                Click(f, "btnF5_Click")
+                                Click(f, "btnF6_Click")
+                                Dim list = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprTransDetails_Sheet1")
+                                Return Enumerable.Range(0, list.RowCount).Any(Function(r) list.Cells(r, 1).Text = "Update")
+                            End Function)
+        Assert.True(listed, "not listed; messages: " & String.Join(" | ", Ui.Messages))
+        Ui.Messages.Clear()
+        Ui.Run(Sub() Click(f, "UpdatePANForToolStripMenuItem_Click"))
+        Assert.Equal({"Do you want to Update PAN and Status as per the Name from Deductee Master for all record for selected criterion."}, Ui.Messages)
+        Ui.Run(Sub() f.Close())
+    End Sub
+
+    <Fact>
     Public Sub Form27Q_OffshoreFundIncomeToAnIndividual_RateIncludesTheCess()
         NewAssessee()
         Ui.Messages.Clear()
