@@ -190,8 +190,8 @@ Partial Public Class frm140_NonSalaryTDS
                 If SelectedRecord <> "" Then
                     ' Strips every character except digits, dots, commas, spaces and hyphens
                     ' before the list goes into IN(...). For example, "12, 15, 20" passes
-                    ' unchanged and "12a" becomes "12". If nothing is left, the update is skipped,
-                    ' but the grid is still reloaded and the message still shows.
+                    ' unchanged and "12a" becomes "12". If nothing is left, the update and the
+                    ' message are skipped, but the grid is still reloaded.
                     SelectedRecord = System.Text.RegularExpressions.Regex.Replace(SelectedRecord, "[^0-9., -]", "")
                     If SelectedRecord <> "" Then
                         ' The two branches differ in identifier quoting: brackets when
@@ -225,15 +225,15 @@ Partial Public Class frm140_NonSalaryTDS
                 ' come back into view.
                 Call LoadAllTransaction(False)
 
-                MsgBox("PAN and Status Updated for the selected records from Deductee Master", MsgBoxStyle.OkOnly)
+                If SelectedRecord <> "" Then MsgBox("PAN and Status Updated for the selected records from Deductee Master", MsgBoxStyle.OkOnly)
 
             End If
         End If
     End Sub
     ''' <summary>
     ''' Unlike the selected-records version, this takes every row the filter leaves visible, or
-    ''' every non-empty row when no filter is set. The reload and message happen even if no ID was
-    ''' collected.
+    ''' every non-empty row when no filter is set. The reload happens even if no ID was collected,
+    ''' the message only if one was.
     ''' </summary>
     Private Sub UpdatePANForToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles UpdatePANForToolStripMenuItem.Click
 
@@ -315,7 +315,7 @@ Partial Public Class frm140_NonSalaryTDS
 
             Call LoadAllTransaction(False)
 
-            MsgBox("PAN and Status Updated Successfully from Deductee Master.", MsgBoxStyle.OkOnly)
+            If SelectedRecord <> "" Then MsgBox("PAN and Status Updated Successfully from Deductee Master.", MsgBoxStyle.OkOnly)
 
         End If
     End Sub
