@@ -370,7 +370,7 @@ err_Renamed:
                 End If
             End If
             LoadAllTransaction(False)
-            MsgBox("PAN and Status Updated for the selected records from Deductee Master")
+            If strID <> "" Then MsgBox("PAN and Status Updated for the selected records from Deductee Master")
         End If
     End Sub
 
@@ -454,7 +454,7 @@ err_Renamed:
             End If
         End If
         LoadAllTransaction(False)
-        MsgBox("PAN and Status Updated Successfully from Deductee Master.")
+        If strID <> "" Then MsgBox("PAN and Status Updated Successfully from Deductee Master.")
     End Sub
 
     Private Function ToNumericIDList(ByVal strID As String) As String
