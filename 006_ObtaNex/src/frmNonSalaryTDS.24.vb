@@ -36,6 +36,8 @@ Partial Public Class frmNonSalaryTDS
     Inherits System.Windows.Forms.Form
 
     Private Sub VerifyPANForSelectedQuarterToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VerifyPANForSelectedQuarterToolStripMenuItem.Click
+        Dim rsTransaction As SqlClient.SqlDataReader = Nothing
+        Dim mySqlReader As MySql.Data.MySqlClient.MySqlDataReader = Nothing
         ' Any error shows a message and then resumes at found, which restores the default cursor.
         On Error GoTo err_Renamed
 
@@ -63,8 +65,6 @@ Partial Public Class frmNonSalaryTDS
                 System.IO.Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString() & "-1")
             End If
             Dim ObjFSO, ts, ds As Object
-            Dim rsTransaction As SqlClient.SqlDataReader
-            Dim mySqlReader As MySql.Data.MySqlClient.MySqlDataReader = Nothing
             Dim strTransaction, strInclude As String
             Dim strPAN, strDeducteeName, strPreviousPAN As String
 
@@ -221,6 +221,7 @@ Partial Public Class frmNonSalaryTDS
                             End If
                         End If
                     End While
+                    ts.Close()
 
                     ' At this point strTransaction holds the master select from above, not the
                     ' transaction query, so these changes go to TDS_DeducteeDetails.
@@ -236,6 +237,7 @@ Partial Public Class frmNonSalaryTDS
                         strInclude = strInclude + ds.ReadLine
                         System.Windows.Forms.Application.DoEvents()
                     End While
+                    ds.Close()
                 End If
 
                 lblStatus.Text = ""
@@ -253,11 +255,10 @@ Partial Public Class frmNonSalaryTDS
                     MsgBox("Invalid PANs are found in your TDS Annexure" & vbCrLf & "Use the PAN Flag Filter to know Invalid PAN Entries", MsgBoxStyle.Critical)
                 End If
 
+                lblStatus.Text = "PAN Verification Completed"
+            Else
+                lblStatus.Text = "PAN Verification Response not Received"
             End If
-            ' This status is set whether or not ProcessPANNew succeeded.
-            lblStatus.Text = "PAN Verification Completed"
-        Else
-            lblStatus.Text = "PAN Verification Response not Received"
 
         End If
 
@@ -266,6 +267,9 @@ found:
 
         Exit Sub
 err_Renamed:
+        FileClose(3)
+        If rsTransaction IsNot Nothing AndAlso Not rsTransaction.IsClosed Then rsTransaction.Close()
+        If mySqlReader IsNot Nothing AndAlso Not mySqlReader.IsClosed Then mySqlReader.Close()
         MsgBox("frmNonSalaryTDS - btnVerifyPAN_Click :" & vbCrLf & Err.Description)
         Resume found
     End Sub
