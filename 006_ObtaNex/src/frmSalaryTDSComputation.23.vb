@@ -447,6 +447,7 @@ EventErrHand:
                         End If
 
                     Loop
+                    StreamPAN.Close()
                     ' The same select used to load the table is passed, so changes are written
                     ' back against the rows it covers.
                     Call UpdateDataSet(strSQLArr, dtTable)
@@ -463,6 +464,7 @@ EventErrHand:
                         strPanStatus = strPanStatus + (StreamPANInvalid.ReadLine)
                         Application.DoEvents()
                     Loop
+                    StreamPANInvalid.Close()
                 End If
                 lblStatus.Text = ""
                 ' PAN flags are written and the grid reloaded only when at least one invalid PAN
@@ -478,10 +480,10 @@ EventErrHand:
                 Else
                     MsgBox("Invalid PANs are found in your TDS / Salary Annexure" & vbCrLf & "Use the PAN Flag Filter to know Invalid PAN Entries", MsgBoxStyle.Critical)
                 End If
+                lblStatus.Text = "PAN Verification Completed"
+            Else
+                lblStatus.Text = "PAN Verification Response not Received"
             End If
-            lblStatus.Text = "PAN Verification Completed"
-        Else
-            lblStatus.Text = "PAN Verification Response not Received"
         End If
 
 EventExit:
@@ -491,6 +493,7 @@ EventExit:
         Exit Sub
 
 EventErrHand:
+        FileClose(3)
         MsgBox("frmSalaryTDSComputation - btnVerifyPAN_Click :" & vbCrLf & Err.Description)
         Resume EventExit
     End Sub
