@@ -394,6 +394,7 @@ Partial Public Class frm138_SalaryTDSComputation
                         End If
 
                     Loop
+                    tsv.Close()
 
                     Call UpdateDataSet(strSQL, dsDeduct)
                 End If
@@ -407,6 +408,7 @@ Partial Public Class frm138_SalaryTDSComputation
                         strInvalidPANList = strInvalidPANList + tsf.ReadLine
                         Application.DoEvents()
                     Loop
+                    tsf.Close()
                 End If
 
                 lblStatus.Text = ""
@@ -422,12 +424,12 @@ Partial Public Class frm138_SalaryTDSComputation
                 End If
 
 
+                lblStatus.Text = "PAN Verification Completed"
+            Else
+                lblStatus.Text = "PAN Verification Response not Received"
             End If
-            lblStatus.Text = "PAN Verification Completed"
 
 
-        Else
-            lblStatus.Text = "PAN Verification Response not Received"
         End If
 
         Me.Cursor = Cursors.Default
