@@ -38,8 +38,8 @@ Partial Public Class frmSalaryTDSComputation
         End While
 
         MsgBox("Save the challan file in the same folder where you will save the text file of the e-TDS Return", MsgBoxStyle.Information)
-        ' 1. Enter Assessee No
-        While frmWeb.WebBrowser1.Document.GetElementById("TAN_NO").Name.ToString = ""
+        ' 1. Enter Assessee No (waiting for the TAN_NO field only while the page is still loading)
+        While frmWeb.WebBrowser1.ReadyState <> WebBrowserReadyState.Complete AndAlso frmWeb.WebBrowser1.Document.GetElementById("TAN_NO").Name.ToString = ""
             Application.DoEvents()
         End While
         frmWeb.WebBrowser1.Document.Forms("TanSearch").DomElement("TAN_NO").value = frmAssesseeIndex.txtTAN.Text
