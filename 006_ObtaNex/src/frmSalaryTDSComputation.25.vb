@@ -12,6 +12,10 @@ Partial Class frmSalaryTDSComputation
         ' window, with whatever the report holds.
         On Error Resume Next
 
+        If Report.ReportToView IsNot Nothing Then
+            Report.ReportToView.Close()
+            Report.ReportToView.Dispose()
+        End If
         Report.ReportToView = Nothing
         ' A fresh ReportDocument is used on every preview so that no fields are left over from the
         ' previous challan.
