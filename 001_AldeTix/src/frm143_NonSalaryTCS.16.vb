@@ -16,6 +16,10 @@ Partial Public Class frm143_NonSalaryTCS
         ' can open partly filled.
         On Error Resume Next
 
+        If Report.ReportToView IsNot Nothing Then
+            Report.ReportToView.Close()
+            Report.ReportToView.Dispose()
+        End If
         Report.ReportToView = Nothing
         Report.ReportToView = New ReportDocument
         Report.ReportToView.Load(Application.StartupPath & "\Reports\Challan281.rpt", OpenReportMethod.OpenReportByDefault)
