@@ -14,6 +14,10 @@ Partial Public Class frm144_NonSalaryNonResidence
         On Error Resume Next
         ' A fresh ReportDocument is made for each preview, so values from the previously selected
         ' row do not carry over.
+        If ReportToView IsNot Nothing Then
+            ReportToView.Close()
+            ReportToView.Dispose()
+        End If
         ReportToView = Nothing
         ReportToView = New CrystalDecisions.CrystalReports.Engine.ReportDocument
         ReportToView.Load(Application.StartupPath & "\Reports\Challan281.rpt")
