@@ -282,6 +282,7 @@ L1:
                     ' A cancelled dialog leaves FileName empty, so the copy raises an error and
                     ' the handler ends the method before the return is generated.
                     System.IO.File.Copy(ofdConsolidatedFile.FileName, strFolderpath1)
+                    strConsolidateFilePath26Q = strFolderpath1
 
 
                 End If
