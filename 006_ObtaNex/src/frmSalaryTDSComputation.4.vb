@@ -484,6 +484,7 @@ ERR1:
                     ' cancelled dialog leaves an empty source. Either case jumps to ERR1 and no
                     ' return is generated.
                     File.Copy(dlgOpen.FileName, strConsolidatedAssesseeFilePath)
+                    strConsolidateFilePath24Q = strConsolidatedAssesseeFilePath
 
                 End If
             Else
