@@ -290,6 +290,7 @@ Partial Public Class frmSalaryTDSComputation
 
                     strQPhysicalAIPPath = strQAIPFolder & "\" & frmAssesseeIndex.txtTAN.Text & "_" & lblFY.Text.Substring(0, 4) & Microsoft.VisualBasic.Right(lblFY.Text, 2) & "_24Q_" & cboQuarter.Text & ".tds"
                     System.IO.File.Copy(ODialog1.FileName, strQPhysicalAIPPath)
+                    strConsolidateFilePath24Q = strQPhysicalAIPPath
                 End If
             Else
                 MsgBox("Please browse the Consolidate File from which you have prepared the Revised TDS Return", MsgBoxStyle.OkOnly)
