@@ -10,6 +10,7 @@ Partial Public Class frm144_NonSalaryNonResidence
     Inherits System.Windows.Forms.Form
 
     Private Sub LoadDeductorInfo()
+        On Error GoTo ErrPart
         DataGateway.CheckDatabaseConnection()
         CheckTDSComputationDeductorInfoTable()
         ' Apostrophes are doubled so text values stay inside their SQL literals. Val turns a
@@ -183,6 +184,7 @@ ExitHere:
         End If
 
         Exit Sub
+ErrPart:
         MsgBox("Error at frm144_NonSalaryNonResidence : LoadDeductorInfo " & vbCrLf & Err.Description, MsgBoxStyle.Information)
         Resume ExitHere
     End Sub
