@@ -60,7 +60,7 @@ Partial Public Class frm144_NonSalaryNonResidence
         Try
         ' Nothing is deleted unless the user confirms here.
         If MsgBox("This will clear Challan Details and TDS Transaction for the Selected Criterion from the Database." & vbCrLf & "Do you want to continue?", MsgBoxStyle.YesNo + MsgBoxStyle.Information, "GalreRen Forms") = MsgBoxResult.No Then Exit Sub
-        If strFileName.EndsWith(".tds") Then
+        If strFileName.EndsWith(".tds", StringComparison.OrdinalIgnoreCase) Then
             strTypeOfFile = "Consolidate"
         Else
             strTypeOfFile = "Text"
