@@ -6,10 +6,10 @@ Partial Public Class frm144_NonSalaryNonResidence
 
     Private Sub checkFVUError()
         Dim ObjFVU As System.IO.StreamReader
-        ' Every "fvu" in the output file name becomes "txt"; folder names are left as they are. For
-        ' example, "D:\ret\Q1.fvu" becomes "D:\ret\Q1.txt".
+        ' Only the extension of the output file is changed to ".txt", whatever its case. For
+        ' example, "D:\ret\Q1.FVU" becomes "D:\ret\Q1.txt".
         Dim filePath As String = strOutFilePath
-        If filePath <> "" Then filePath = Path.Combine(Path.GetDirectoryName(filePath), Replace(Path.GetFileName(filePath), "fvu", "txt"))
+        If filePath <> "" Then filePath = Path.ChangeExtension(filePath, "txt")
         ' Reading the report needs both a path and at least one row in the error sheet. Otherwise
         ' nothing is read or highlighted.
         If filePath <> "" And sprErrorFile_Sheet1.NonEmptyRowCount > 0 Then
@@ -80,10 +80,11 @@ Partial Public Class frm144_NonSalaryNonResidence
     Private Sub btnValidate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnValidate.Click
         If sprErrorFile_Sheet1.NonEmptyRowCount > 0 Then
             ' Old flags are cleared first so that only rows named in the current report stay
-            ' flagged. Row colours are not reset here.
+            ' flagged. Flagged rows get their usual colour back.
             For iDetail As Int16 = 0 To sprTransDetails_Sheet1.NonEmptyRowCount - 1
                 If sprTransDetails_Sheet1.Cells(iDetail, 49).Text = "Y" Then
                     sprTransDetails_Sheet1.Cells(iDetail, 49).Text = ""
+                    sprTransDetails_Sheet1.Rows(iDetail).BackColor = If(Val(sprTransDetails_Sheet1.Cells(iDetail, 19).Text) = 0, Color.White, Color.PaleGreen)
                 End If
             Next
 
