@@ -42,6 +42,7 @@ Partial Public Class frm144_NonSalaryNonResidence
                     Case Else
                         If sprEntry_Sheet1.Cells(3, 7).Text = "N" Or sprEntry_Sheet1.Cells(3, 7).Text = "" Then
                             If cboReturnType.Text = "Original" Or cboUpdationMode.Text = "Add" Then
+                                If CheckPan(sprEntry_Sheet1.Cells(3, 5).Text.Trim.ToUpper) AndAlso sprEntry_Sheet1.Cells(1, 3).Text.StartsWith("C") Then sprEntry_Sheet1.Cells(1, 3).Text = ""
                                 If Not CheckPan(sprEntry_Sheet1.Cells(3, 5).Text.Trim.ToUpper) Then
                                     sprEntry_Sheet1.Cells(3, 5).BackColor = lblPartialMAtch.BackColor
                                 ElseIf chkValidatePAN.Checked Then
@@ -63,6 +64,7 @@ Partial Public Class frm144_NonSalaryNonResidence
                 End Select
             Else
                 sprEntry_Sheet1.Cells(3, 5).Text = ""
+                sprEntry_Sheet1.Cells(3, 7).Text = ""
                 sprEntry_Sheet1.Cells(3, 5).BackColor = lblPartialMAtch.BackColor
                 sprEntry_Sheet1.Cells(1, 3).Text = "C - In case of deduction of tax at higher rate due to non-availability of PAN"
                 sprEntry_Sheet1.Cells(5, 7).Text = ""
