@@ -68,6 +68,7 @@ Partial Public Class frmNonSalaryTDS
                                     If Not (CheckPan(sprEntry_Sheet1.Cells(4, 5).Text.Trim.ToUpper)) Then
                                         sprEntry_Sheet1.Cells(4, 5).BackColor = lblPartialMatch.BackColor
                                     Else
+                                        If sprEntry_Sheet1.Cells(1, 3).Text.StartsWith("C") Then sprEntry_Sheet1.Cells(1, 3).Text = ""
                                         If chkValidatePAN.Checked Then
                                             If Not PANValidation.CheckPANExist(sprEntry_Sheet1.Cells(4, 5).Text.Trim.ToUpper) Then
                                                 sprEntry_Sheet1.Cells(4, 5).BackColor = lblPartialMatch.BackColor
@@ -98,6 +99,7 @@ Partial Public Class frmNonSalaryTDS
                     ' The ID is not in dtPAN, so the deductee fields are cleared and the row
                     ' defaults to reason C and code 2.
                     sprEntry_Sheet1.Cells(4, 5).Text = ""
+                    sprEntry_Sheet1.Cells(3, 7).Text = ""
                     sprEntry_Sheet1.Cells(4, 5).BackColor = lblPartialMatch.BackColor
                     sprEntry_Sheet1.Cells(1, 3).Text = "C - In case of deduction of tax at higher rate due to non-availability of PAN"
                     sprEntry_Sheet1.Cells(2, 5).Text = ""
