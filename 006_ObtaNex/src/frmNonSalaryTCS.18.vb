@@ -60,16 +60,16 @@ Partial Public Class frmNonSalaryTCS
         ' column unset.
         If cboReturnType.Text = "Revised" Or strTypeOfFile = "Consolidate" Then
             row("Fees") = Val(FVUFields(39))
-            If FVUFields(40) = "200" Then
+            If FVUFields.Length > 40 AndAlso FVUFields(40) = "200" Then
                 row("MinorHead") = "200 - TDS payable by taxpayer"
-            ElseIf FVUFields(40) = "400" Then
+            ElseIf FVUFields.Length > 40 AndAlso FVUFields(40) = "400" Then
                 row("MinorHead") = "400 - TDS regular assessment (Raised by I. T, Dept.)"
             End If
         Else
             row("Fees") = Val(FVUFields(38))
-            If FVUFields(39) = "200" Then
+            If FVUFields.Length > 39 AndAlso FVUFields(39) = "200" Then
                 row("MinorHead") = "200 - TDS payable by taxpayer"
-            ElseIf FVUFields(39) = "400" Then
+            ElseIf FVUFields.Length > 39 AndAlso FVUFields(39) = "400" Then
                 row("MinorHead") = "400 - TDS regular assessment (Raised by I. T, Dept.)"
             End If
         End If
