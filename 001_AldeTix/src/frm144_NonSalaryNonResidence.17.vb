@@ -83,7 +83,7 @@ Partial Public Class frm144_NonSalaryNonResidence
             strSection = ""
             If RowIndexs Is Nothing Then
                 For i As Integer = 0 To sprTransDetails_Sheet1.NonEmptyRowCount - 1
-                    If sprTransDetails_Sheet1.IsAnyCellInRowSelected(i) = True Then
+                    If sprTransDetails_Sheet1.IsAnyCellInRowSelected(i) = True AndAlso Val(sprTransDetails_Sheet1.Cells(i, 19).Value) = 0 Then
                         ' Section and major head come from the first row that reaches this point.
                         ' Column 38 gives the first three characters of the section. Column 20
                         ' equal to "1" gives the company head, and anything else gives the
@@ -139,7 +139,7 @@ Partial Public Class frm144_NonSalaryNonResidence
                 Next
             Else
                 For i As Integer = 0 To RowIndexs.Length - 1
-                    If sprTransDetails_Sheet1.IsAnyCellInRowSelected(RowIndexs(i)) = True Then
+                    If sprTransDetails_Sheet1.IsAnyCellInRowSelected(RowIndexs(i)) = True AndAlso Val(sprTransDetails_Sheet1.Cells(RowIndexs(i), 19).Value) = 0 Then
                         If strSection = "" Then
                             strSection = Microsoft.VisualBasic.Left(Trim(sprTransDetails_Sheet1.Cells(RowIndexs(i), 38).Text), 3)
                             If sprTransDetails_Sheet1.Cells(RowIndexs(i), 20).Text = "1" Then
