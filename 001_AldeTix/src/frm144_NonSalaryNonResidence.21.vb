@@ -346,7 +346,6 @@ L1:
     "Do you want to continue?"
 
         If MsgBox(strMessage, MsgBoxStyle.YesNo + MsgBoxStyle.Question) = MsgBoxResult.No Then
-            lblStatus.Text = "PAN Verification Response not Received"
             Me.Cursor = Cursors.Default
             Exit Sub
         End If
