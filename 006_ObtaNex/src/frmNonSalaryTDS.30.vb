@@ -274,9 +274,9 @@ L1:
         Dim objRead As System.IO.StreamReader
         Dim strElements(100) As String
 
-        ' Every "fvu" in the path is replaced, e.g. "C:\out\abc.fvu" becomes "C:\out\abc.txt", so
+        ' Only the extension is changed, e.g. "C:\out\abc.fvu" becomes "C:\out\abc.txt", so
         ' the text file must sit beside the fvu file under the same name.
-        strTxtPath = Replace(strOutFilePath, "fvu", "txt")
+        strTxtPath = System.IO.Path.ChangeExtension(strOutFilePath, "txt")
 
         If strTxtPath <> "" And sprErrorFile_Sheet1.NonEmptyRowCount > 0 Then
             objRead = System.IO.File.OpenText(strTxtPath)
@@ -343,6 +343,7 @@ L1:
             For i As Int16 = 0 To sprTransDetails_Sheet1.NonEmptyRowCount - 1
                 If sprTransDetails_Sheet1.Cells(i, 42).Text = "Y" Then
                     sprTransDetails_Sheet1.Cells(i, 42).Text = ""
+                    sprTransDetails_Sheet1.Rows(i).BackColor = If(Val(sprTransDetails_Sheet1.Cells(i, 18).Text) = 0, Color.White, Color.PaleGreen)
                 End If
             Next
 
