@@ -17,6 +17,9 @@ Partial Public Class frm144_NonSalaryNonResidence
         Dim strTableName As String
         Dim dtTransaction As New DataTable
         Dim strSQL As String
+        ' Quote-safe copies of the branch and section texts used in the queries below
+        Dim cboBranch As New FilterText(EscapeSqlText(Me.cboBranch.Text))
+        Dim cboSection As New FilterText(EscapeSqlText(Me.cboSection.Text))
 
         If cboReturnType.Text = "Original" Then
             strSelectFields = "ID,'',DeducteeName,PAN,PaymentDate,DeductionDate,TDSSection,RateAsPer,Rate,ManualRate,AmountPaid,TDS,Surcharge,EduCess,TotalTDS,AmtAfterTDS,ReasonForDeduction,CertNo,ChallanStatus,TagedChallanID,DeducteeCode,NatureOfPayment,'','',NatureOfRemittance,AckNo15CA,GrossingUp,Country,'','','','','','','',DeducteeRecNo,PANFlag,'',ReturnSecCode,'',Branch ,EmailID,ContactNo,Address,TIN,AmtSec194N,AmtSec194NF20L,TDSYesNo,TaxOptOut115BAC,''"
@@ -1134,4 +1137,18 @@ Partial Public Class frm144_NonSalaryNonResidence
         End If
         CalculateTDSAndChallanTotal()
     End Sub
+
+    Private Function EscapeSqlText(ByVal strValue As String) As String
+        If strValue Is Nothing Then Return ""
+        If blnIsMySql Then strValue = strValue.Replace("\", "\\")
+        Return strValue.Replace("'", "''")
+    End Function
+
+    Private Class FilterText
+        Public ReadOnly Text As String
+
+        Public Sub New(ByVal strText As String)
+            Text = strText
+        End Sub
+    End Class
 End Class
