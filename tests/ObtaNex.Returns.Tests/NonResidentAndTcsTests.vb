@@ -264,6 +264,35 @@ Public Class NonResidentAndTcsTests
         ' The overseas tour package (6CO) is left out of the 75% rate of 14/05/2020 to 31/03/2021,
         ' whichever cell is picked last.
         Assert.Equal({5.0, 5.0}, rates)
+    End Sub
+
+    <Fact>
+    Public Sub Form27Q_RowSavedAfterACashWithdrawalRowDoesNotTakeItsAmounts()
+        Dim no = NewAssessee()
+        Ui.Messages.Clear()
+        Ui.Run(Sub() Click(List(), "lbl27Q1_Click"))
+        Dim f = OpenForm("frmNonSalaryNonResidence")
+        Dim fy = Ui.Run(Function() Field(Of Control)(f, "lblFY").Text)
+        Ui.Run(Sub()
+                   Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprEntry_Sheet1")
+                   For Each name In {"CASH DRAWER", "OVERSEAS LICENSOR"}
+                       sheet.Cells(2, 1).Value = name
+                       sheet.Cells(0, 1).Value = "20/06/" & fy.Substring(0, 4)
+                       sheet.Cells(1, 1).Value = "20/06/" & fy.Substring(0, 4)
+                       sheet.Cells(3, 1).Value = "Royalty"
+                       sheet.Cells(3, 5).Value = "AAACL5678L"
+                       sheet.Cells(5, 1).Value = 80000
+                       If name = "CASH DRAWER" Then
+                           ' The cash withdrawn over 20 lakh and over 1 crore (section 194N).
+                           sheet.Cells(1, 11).Value = 3000000
+                           sheet.Cells(2, 11).Value = 12000000
+                       End If
+                       Click(f, "btnF5_Click")
+                   Next
+               End Sub)
+        Dim amounts = Function(name As String) CStr(Sql("Select Concat(AmtSec194NF20L, '/', AmtSec194NF1Crore) From `TDS_NonResidentTDSTransaction_" & fy & "` Where AssesseeNo=" & no & " And DeducteeName='" & name & "'"))
+        Assert.Equal("3000000/12000000", amounts("CASH DRAWER"))
+        Assert.Equal("0/0", amounts("OVERSEAS LICENSOR"))
         Assert.Empty(Ui.Messages)
         Ui.Run(Sub() f.Close())
         Assert.Empty(Ui.Messages)
