@@ -298,4 +298,38 @@ Public Class NonResidentAndTcsTests
         Assert.Empty(Ui.Messages)
         Ui.Run(Sub() f.Close())
     End Sub
+
+    <Fact>
+    Public Sub Form27Q_ChallanForSelectedRecordsLeavesARowAlreadyChargedOnItsChallan()
+        Dim no = NewAssessee()
+        Ui.Messages.Clear()
+        Save27QQuarter(8000)
+        Dim f = OpenForm("frmNonSalaryNonResidence")
+        Dim fy = Ui.Run(Function() Field(Of Control)(f, "lblFY").Text)
+        Dim challanOf = Function(name As String) CStr(Sql("Select TagedChallanID From `TDS_NonResidentTDSTransaction_" & fy & "` Where AssesseeNo=" & no & " And DeducteeName='" & name & "'"))
+        Dim first = challanOf("OVERSEAS LICENSOR")
+        LeavingInputBoxes(Sub()
+                              Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprEntry_Sheet1")
+                              sheet.Cells(2, 1).Value = "OVERSEAS CONSULTANT"
+                              sheet.Cells(0, 1).Value = "25/06/" & fy.Substring(0, 4)
+                              sheet.Cells(1, 1).Value = "25/06/" & fy.Substring(0, 4)
+                              sheet.Cells(3, 1).Value = "Fees for technical services where the agreement is made on or after April 1, 1976"
+                              sheet.Cells(3, 5).Value = "AAACC2468C"
+                              sheet.Cells(5, 1).Value = 50000
+                              sheet.Cells(3, 3).Value = 5000
+                              Click(f, "btnF5_Click")
+                              Click(f, "btnF6_Click")
+                              ' Both rows picked in the list (Ctrl+click), the first one already on its challan.
+                              Dim list = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprTransDetails_Sheet1")
+                              For r = 0 To list.NonEmptyRowCount - 1
+                                  list.GetType().GetMethod("AddSelection", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(list, New Object() {r, -1, 1, -1})
+                              Next
+                              Click(f, "PrepareChallanForSelectedRecordToolStripMenuItem_Click")
+                          End Sub)
+        Assert.NotEqual("0", first)
+        Assert.Equal(first, challanOf("OVERSEAS LICENSOR"))
+        Assert.NotEqual(first, challanOf("OVERSEAS CONSULTANT"))
+        Assert.NotEqual("0", challanOf("OVERSEAS CONSULTANT"))
+        Ui.Run(Sub() f.Close())
+    End Sub
 End Class
