@@ -78,7 +78,7 @@ Partial Public Class frmSalaryTDSComputation
         If MsgBox("This will clear Challan Details and TDS Transaction for the Selected Criterion from the Database." & vbCrLf & "Do you want to continue?", MsgBoxStyle.Information + vbYesNo, "GalreRen Forms") = MsgBoxResult.No Then Exit Sub
 
         ' The file type follows only the .tds extension; any other name is treated as a text file.
-        If OpenFileDialog1.FileName.EndsWith(".tds") Then
+        If OpenFileDialog1.FileName.EndsWith(".tds", StringComparison.OrdinalIgnoreCase) Then
             strTypeOfFile = "Consolidate"
         Else
             strTypeOfFile = "Text"
