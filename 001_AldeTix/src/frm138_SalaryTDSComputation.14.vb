@@ -93,7 +93,7 @@ Partial Public Class frm138_SalaryTDSComputation
         vbExclamation + vbYesNo, "TaxPro Forms") = vbNo Then
             Exit Sub
         Else
-            If strFilePath.EndsWith(".tds") Then
+            If strFilePath.EndsWith(".tds", StringComparison.OrdinalIgnoreCase) Then
                 strTypeOfFile = "Consolidate"
             Else
                 strTypeOfFile = "Text"
