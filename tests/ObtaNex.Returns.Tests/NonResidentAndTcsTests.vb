@@ -264,6 +264,8 @@ Public Class NonResidentAndTcsTests
         ' The overseas tour package (6CO) is left out of the 75% rate of 14/05/2020 to 31/03/2021,
         ' whichever cell is picked last.
         Assert.Equal({5.0, 5.0}, rates)
+        Assert.Empty(Ui.Messages)
+        Ui.Run(Sub() f.Close())
     End Sub
 
     <Fact>
@@ -293,8 +295,6 @@ Public Class NonResidentAndTcsTests
         Dim amounts = Function(name As String) CStr(Sql("Select Concat(AmtSec194NF20L, '/', AmtSec194NF1Crore) From `TDS_NonResidentTDSTransaction_" & fy & "` Where AssesseeNo=" & no & " And DeducteeName='" & name & "'"))
         Assert.Equal("3000000/12000000", amounts("CASH DRAWER"))
         Assert.Equal("0/0", amounts("OVERSEAS LICENSOR"))
-        Assert.Empty(Ui.Messages)
-        Ui.Run(Sub() f.Close())
         Assert.Empty(Ui.Messages)
         Ui.Run(Sub() f.Close())
     End Sub
@@ -330,6 +330,33 @@ Public Class NonResidentAndTcsTests
         Assert.Equal(first, challanOf("OVERSEAS LICENSOR"))
         Assert.NotEqual(first, challanOf("OVERSEAS CONSULTANT"))
         Assert.NotEqual("0", challanOf("OVERSEAS CONSULTANT"))
+        Ui.Run(Sub() f.Close())
+    End Sub
+
+    <Fact>
+    Public Sub Form27Q_RowOfABranchNamedWithAnApostropheIsListed()
+        NewAssessee()
+        Ui.Messages.Clear()
+        Ui.Run(Sub() Click(List(), "lbl27Q1_Click"))
+        Dim f = OpenForm("frmNonSalaryNonResidence")
+        Dim fy = Ui.Run(Function() Field(Of Control)(f, "lblFY").Text)
+        Dim listed = Ui.Run(Function()
+                                ' The branch is typed into the branch box.
+                                Field(Of ComboBox)(f, "cboBranch").Text = "ST. JOHN'S ROAD"
+                                Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprEntry_Sheet1")
+                                sheet.Cells(2, 1).Value = "OVERSEAS LICENSOR"
+                                sheet.Cells(0, 1).Value = "20/06/" & fy.Substring(0, 4)
+                                sheet.Cells(1, 1).Value = "20/06/" & fy.Substring(0, 4)
+                                sheet.Cells(3, 1).Value = "Royalty"
+                                sheet.Cells(3, 5).Value = "AAACL5678L"
+                                sheet.Cells(5, 1).Value = 80000
+                                Click(f, "btnF5_Click")
+                                Click(f, "btnF6_Click")
+                                Dim list = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprTransDetails_Sheet1")
+                                Return Enumerable.Range(0, list.RowCount).Any(Function(r) list.Cells(r, 2).Text = "OVERSEAS LICENSOR")
+                            End Function)
+        Assert.True(listed, "not listed; messages: " & String.Join(" | ", Ui.Messages))
+        Assert.Empty(Ui.Messages)
         Ui.Run(Sub() f.Close())
     End Sub
 End Class
