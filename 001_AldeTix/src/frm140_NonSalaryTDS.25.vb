@@ -235,7 +235,7 @@ Partial Public Class frm140_NonSalaryTDS
     End Sub
 
     Private Sub DownLoadCINFileFromChrome()
-        On Error Resume Next
+        On Error GoTo err_Handler
         Dim intRow As Integer
         Dim dtStartDate As Date
         Dim dtEndDate As Date
