@@ -287,10 +287,10 @@ Err_ReadBatchHeader:
             strSectionCode = ""
             If FilteredInRow Is Nothing Then
                 For i As Integer = 0 To sprTransDetails_Sheet1.NonEmptyRowCount - 1
-                    If sprTransDetails_Sheet1.IsAnyCellInRowSelected(i) Then
-                        ' Section and major head come from the first selected row only. Column 19
-                        ' equal to "1" selects the company head, anything else the non-company
-                        ' head.
+                    If sprTransDetails_Sheet1.IsAnyCellInRowSelected(i) AndAlso Val(sprTransDetails_Sheet1.Cells(i, 18).Value) = 0 Then
+                        ' Section and major head come from the first selected row without a
+                        ' challan (column 18 zero). Column 19 equal to "1" selects the company
+                        ' head, anything else the non-company head.
                         If strSectionCode = "" Then
                             strSectionCode = Microsoft.VisualBasic.Left(sprTransDetails_Sheet1.Cells(i, 33).Text, 3)
                             If sprTransDetails_Sheet1.Cells(i, 19).Text = "1" Then
@@ -335,7 +335,7 @@ Err_ReadBatchHeader:
                 Next
             Else
                 For jj As Integer = 0 To FilteredInRow.Length - 1
-                    If sprTransDetails_Sheet1.IsAnyCellInRowSelected(FilteredInRow(jj)) Then
+                    If sprTransDetails_Sheet1.IsAnyCellInRowSelected(FilteredInRow(jj)) AndAlso Val(sprTransDetails_Sheet1.Cells(FilteredInRow(jj), 18).Value) = 0 Then
                         If strSectionCode = "" Then
                             strSectionCode = Microsoft.VisualBasic.Left(sprTransDetails_Sheet1.Cells(FilteredInRow(jj), 33).Text, 3)
                             If sprTransDetails_Sheet1.Cells(FilteredInRow(jj), 19).Text = "1" Then 'Company
