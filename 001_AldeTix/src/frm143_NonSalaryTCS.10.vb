@@ -279,9 +279,8 @@ Partial Public Class frm143_NonSalaryTCS
                        "And isnull(" & strReturnTable & ".DeducteeName,'') <> isnull(" & strDeducteeMasterTable & ".DeducteeName,'') " &
                        "And TDS_DeducteeDetails.FormNo='27EQ' "
         Else
-            strCriteria = "Update " & strReturnTable & "   " &
+            strCriteria = "Update " & strReturnTable & ", " & strDeducteeMasterTable & "   " &
                        "Set " & strReturnTable & ".DeducteeName=" & strDeducteeMasterTable & ".DeducteeName  " &
-                       "From " & strDeducteeMasterTable & " " &
                        "Where   " &
                        "ifnull(" & strReturnTable & ".PAN,'')=ifnull(" & strDeducteeMasterTable & ".PAN,'') " &
                        "And " & strReturnTable & ".AssesseeNo = " & strDeducteeMasterTable & ".AssesseeNo " &
