@@ -48,8 +48,7 @@ Partial Public Class frmNonSalaryTDS
         End If
         If MsgBox("This will clear Challan Details and TDS Transaction for the Selected Criterion " &
               "from the Database." & vbNewLine & "Do you want to continue?", vbInformation + vbYesNo, "TaxPro Forms") = vbNo Then GoTo ExitImport
-        ' This check is case-sensitive, so a file ending in ".TDS" is read with the text layout.
-        If strFilePathTDS.EndsWith(".tds") Then
+        If strFilePathTDS.EndsWith(".tds", StringComparison.OrdinalIgnoreCase) Then
             strTypeOfFile = "Consolidate"
         Else
             strTypeOfFile = "Text"
