@@ -64,7 +64,7 @@ Partial Public Class frmNonSalaryTCS
             GoTo Exit_btnProcess_Text_File_Click
         End If
 
-        If strFullFilePath.EndsWith(".tds") = True Then
+        If strFullFilePath.EndsWith(".tds", StringComparison.OrdinalIgnoreCase) = True Then
             strTypeOfFile = "Consolidate"
         Else
             strTypeOfFile = "Text"
