@@ -190,13 +190,14 @@ Partial Public Class frm140_NonSalaryTDS
                 If SelectedRecord <> "" Then
                     ' Strips every character except digits, dots, commas, spaces and hyphens
                     ' before the list goes into IN(...). For example, "12, 15, 20" passes
-                    ' unchanged and "12a" becomes "12". If nothing is left, the update is skipped,
-                    ' but the grid is still reloaded and the message still shows.
+                    ' unchanged and "12a" becomes "12". If nothing is left, the update and the
+                    ' message are skipped, but the grid is still reloaded.
                     SelectedRecord = System.Text.RegularExpressions.Regex.Replace(SelectedRecord, "[^0-9., -]", "")
                     If SelectedRecord <> "" Then
-                        ' The two branches differ only in identifier quoting: brackets when
-                        ' blnIsMySql is False, backticks otherwise. The transaction table name
-                        ' carries strTaxYear.
+                        ' The two branches differ in identifier quoting: brackets when
+                        ' blnIsMySql is False, backticks otherwise. MySQL has no UPDATE ... FROM,
+                        ' so its branch names both tables. The transaction table name carries
+                        ' strTaxYear.
                         If blnIsMySql = False Then
                             strSql = "Update [TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "]"
                             strSql = strSql & " Set [TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "].PAN =TDS_DeducteeDetails.PAN ,"
@@ -209,9 +210,9 @@ Partial Public Class frm140_NonSalaryTDS
                             strSql = strSql & " And TDS_DeducteeDetails.FormNo ='26Q'   And [TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "].AssesseeNo =" & Val(lblAssesseeNo.Text) & " And [TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "].ID IN(" & SelectedRecord & ")"
 
                         Else
-                            strSql = "Update `TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "`"
+                            strSql = "Update `TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "`, TDS_DeducteeDetails"
                             strSql = strSql & " Set `TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "`.PAN =TDS_DeducteeDetails.PAN ,"
-                            strSql = strSql & "`TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "`.DeducteeStatus=TDS_DeducteeDetails.Status  From TDS_DeducteeDetails"
+                            strSql = strSql & "`TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "`.DeducteeStatus=TDS_DeducteeDetails.Status "
                             strSql = strSql & " Where `TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "`.DeducteeName = TDS_DeducteeDetails.DeducteeName "
                             strSql = strSql & "  and `TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "`.AssesseeNo = TDS_DeducteeDetails.AssesseeNo  "
                             strSql = strSql & " And TDS_DeducteeDetails.FormNo ='26Q'   And `TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "`.AssesseeNo =" & Val(lblAssesseeNo.Text) & " And `TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "`.ID IN(" & SelectedRecord & ")"
@@ -224,15 +225,15 @@ Partial Public Class frm140_NonSalaryTDS
                 ' come back into view.
                 Call LoadAllTransaction(False)
 
-                MsgBox("PAN and Status Updated for the selected records from Deductee Master", MsgBoxStyle.OkOnly)
+                If SelectedRecord <> "" Then MsgBox("PAN and Status Updated for the selected records from Deductee Master", MsgBoxStyle.OkOnly)
 
             End If
         End If
     End Sub
     ''' <summary>
     ''' Unlike the selected-records version, this takes every row the filter leaves visible, or
-    ''' every non-empty row when no filter is set. The reload and message happen even if no ID was
-    ''' collected.
+    ''' every non-empty row when no filter is set. The reload happens even if no ID was collected,
+    ''' the message only if one was.
     ''' </summary>
     Private Sub UpdatePANForToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles UpdatePANForToolStripMenuItem.Click
 
@@ -301,9 +302,9 @@ Partial Public Class frm140_NonSalaryTDS
                         strSql = strSql & " And TDS_DeducteeDetails.FormNo ='26Q'   And [TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "].AssesseeNo =" & Val(lblAssesseeNo.Text) & " And [TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "].ID IN(" & SelectedRecord & ")"
 
                     Else
-                        strSql = "Update `TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "`"
+                        strSql = "Update `TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "`, TDS_DeducteeDetails"
                         strSql = strSql & " Set `TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "`.PAN =TDS_DeducteeDetails.PAN ,"
-                        strSql = strSql & "`TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "`.DeducteeStatus=TDS_DeducteeDetails.Status  From TDS_DeducteeDetails"
+                        strSql = strSql & "`TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "`.DeducteeStatus=TDS_DeducteeDetails.Status "
                         strSql = strSql & " Where `TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "`.DeducteeName = TDS_DeducteeDetails.DeducteeName "
                         strSql = strSql & "  and `TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "`.AssesseeNo = TDS_DeducteeDetails.AssesseeNo  "
                         strSql = strSql & " And TDS_DeducteeDetails.FormNo ='26Q'   And `TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "`.AssesseeNo =" & Val(lblAssesseeNo.Text) & " And `TDSForm140_NonSalaryTDSTransaction_" & strTaxYear & "`.ID IN(" & SelectedRecord & ")"
@@ -314,7 +315,7 @@ Partial Public Class frm140_NonSalaryTDS
 
             Call LoadAllTransaction(False)
 
-            MsgBox("PAN and Status Updated Successfully from Deductee Master.", MsgBoxStyle.OkOnly)
+            If SelectedRecord <> "" Then MsgBox("PAN and Status Updated Successfully from Deductee Master.", MsgBoxStyle.OkOnly)
 
         End If
     End Sub

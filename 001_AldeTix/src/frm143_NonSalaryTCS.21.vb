@@ -194,9 +194,9 @@ ErrHandle:
     ''' download.
     ''' </summary>
     Private Sub DownLoadCINFileIE()
-        ' With Resume Next, a step that fails, such as a field missing from the page, is passed
-        ' over and the remaining fields are still filled.
-        On Error Resume Next
+        ' A step that fails, such as a field missing from the page, stops the download and
+        ' reports the error.
+        On Error GoTo ErrHandle
         Dim ieApp As New InternetExplorer
         Dim strURL As String
 
@@ -268,7 +268,7 @@ ErrHandle:
                         ' today and msToday stays at today. Later rows can only push the end date
                         ' beyond today, never before it.
                         If m = 1 Then
-                            msFrom = msToday.AddYears(-1).ToString("dd/MM/yyyy")
+                            msFrom = msToday.AddYears(-1)
                         End If
 
                         If myDate > msToday Then
@@ -627,10 +627,10 @@ errHandler:
                         ' Copies PAN and Status from the master row whose DeducteeName and
                         ' AssesseeNo match and whose FormNo is 27EQ. Selected rows with no name
                         ' match in the master keep their current values.
-                        strUpdateQry = "Update " & strTxnTbl & " Set " & _
+                        strUpdateQry = "Update " & strTxnTbl & If(GalreRen_TDS.blnIsMySql, ", " & strRecTbl, "") & " Set " & _
                               "" & strTxnTbl & ".PAN =" & strRecTbl & ".PAN ,".ToString & _
                               "" & strTxnTbl & ".DeducteeStatus=" & strRecTbl & ".Status  " & _
-                              "From " & strRecTbl & _
+                              If(GalreRen_TDS.blnIsMySql, "", "From " & strRecTbl) & _
                               " Where " & _
                               "" & strTxnTbl & ".DeducteeName = " & strRecTbl & ".DeducteeName  " & _
                               " and " & strTxnTbl & ".AssesseeNo = " & strRecTbl & ".AssesseeNo  " & _
@@ -642,7 +642,7 @@ errHandler:
                 End If
 
                 LoadAllTransaction(False)
-                MsgBox("PAN and Status Updated for the selected records from Deductee Master")
+                If strSelID <> "" Then MsgBox("PAN and Status Updated for the selected records from Deductee Master")
             End If
         End If
 

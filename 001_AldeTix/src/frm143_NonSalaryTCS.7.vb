@@ -44,6 +44,7 @@ Partial Public Class frm143_NonSalaryTCS
                  " And FY='" & Replace(lblFY.Text, "'", "''") & "' And Form ='" & "143" & "' " & _
                  "  And ReturnType='" & Replace(cboReturnType.Text, "'", "''") & "'" & _
                  " And Quarter ='" & Replace(cboQuarter.Text, "'", "''") & "'"
+        Dim tblOld As DataTable = GetTable(Replace(strSQL, "Delete From", "Select * From"))
         RunSql(strSQL)
 
         strSQL = "Select * From TDSComputationDeductorInfoTY" & _
@@ -104,7 +105,13 @@ Partial Public Class frm143_NonSalaryTCS
         rowMain("PreviousReceiptNo") = txtPreviousReceiptNo.Text
         rowMain("ConsolidateHashCode") = txtConsolidateHash.Text
         tblEntry.Rows.Add(rowMain)
-        UpdateDataSet(strSQL, tblEntry)
+        ' If the new row cannot be written, the rows read before the delete are written back.
+        If UpdateDataSet(strSQL, tblEntry) = False Then
+            For Each rowOld As DataRow In tblOld.Rows
+                rowOld.SetAdded()
+            Next
+            UpdateDataSet(strSQL, tblOld)
+        End If
 
 Exit_Handler:
         Exit Sub
@@ -316,6 +323,7 @@ Err_Handler:
         Dim strSQL As String
         Dim strField As String
         Dim tableName As String
+        Dim rdrOpen As System.Data.IDataReader = Nothing
         CheckDatabaseConnection()
         CheckTDSNonSalaryTCSTransactionTable("")
         ' Values are read by column name, so the order of this list and the '' literal columns do
@@ -337,6 +345,7 @@ Err_Handler:
         If blnIsMySql = False Then
             Dim reader As SqlClient.SqlDataReader
             reader = GetReader(strSQL)
+            rdrOpen = reader
             If reader.Read Then
                 If cboReturnType.Text = "Revised" Then
                     ' The updation mode is restored only for Revised returns, which are the only
@@ -394,6 +403,7 @@ Err_Handler:
         Else
             Dim reader As MySqlDataReader
             reader = GetReaderMysql(strSQL)
+            rdrOpen = reader
             If reader.Read Then
                 If cboReturnType.Text = "Revised" Then
                     cboUpdationMode.Text = reader("UpdationMode")
@@ -445,6 +455,7 @@ Err_Handler:
 Exit_Handler:
         Exit Sub
 Err_Handler:
+        If rdrOpen IsNot Nothing AndAlso Not rdrOpen.IsClosed Then rdrOpen.Close()
         MsgBox("Error at frm143_NonSalaryTCS : ShowTransaction " & vbCrLf & Err.Description, MsgBoxStyle.Information)
         Resume Exit_Handler
     End Sub

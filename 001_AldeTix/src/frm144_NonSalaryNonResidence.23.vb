@@ -358,9 +358,9 @@ err_Renamed:
                     End If
                     Dim strDeducteeMaster As String = "TDS_DeducteeDetails"
 
-                    strSqlUnSalaryUpdate = "Update " & strTransTable & " Set " & strTransTable & ".PAN =" & strDeducteeMaster & ".PAN ,"
+                    strSqlUnSalaryUpdate = "Update " & strTransTable & If(TaxPro_TDS.blnIsMySql, ", " & strDeducteeMaster, "") & " Set " & strTransTable & ".PAN =" & strDeducteeMaster & ".PAN ,"
                     strSqlUnSalaryUpdate = strSqlUnSalaryUpdate & strTransTable & ".DeducteeStatus=" & strDeducteeMaster & ".Status  "
-                    strSqlUnSalaryUpdate = strSqlUnSalaryUpdate & "From " & strDeducteeMaster
+                    strSqlUnSalaryUpdate = strSqlUnSalaryUpdate & If(TaxPro_TDS.blnIsMySql, "", "From " & strDeducteeMaster)
                     strSqlUnSalaryUpdate = strSqlUnSalaryUpdate & " Where " & strTransTable & ".DeducteeName = " & strDeducteeMaster & ".DeducteeName   and "
                     strSqlUnSalaryUpdate = strSqlUnSalaryUpdate & strTransTable & ".AssesseeNo = " & strDeducteeMaster & ".AssesseeNo   "
                     strSqlUnSalaryUpdate = strSqlUnSalaryUpdate & "And " & strDeducteeMaster & ".FormNo ='27Q'   And " & strTransTable & ".AssesseeNo =" & lblAssesseeNo.Text
@@ -370,7 +370,7 @@ err_Renamed:
                 End If
             End If
             LoadAllTransaction(False)
-            MsgBox("PAN and Status Updated for the selected records from Deductee Master")
+            If strID <> "" Then MsgBox("PAN and Status Updated for the selected records from Deductee Master")
         End If
     End Sub
 
@@ -442,9 +442,9 @@ err_Renamed:
                 End If
                 Dim strDeducteeMaster As String = "TDS_DeducteeDetails"
 
-                strSqlUnSalaryUpdate = "Update " & strTransTable & " Set " & strTransTable & ".PAN =" & strDeducteeMaster & ".PAN ,"
+                strSqlUnSalaryUpdate = "Update " & strTransTable & If(TaxPro_TDS.blnIsMySql, ", " & strDeducteeMaster, "") & " Set " & strTransTable & ".PAN =" & strDeducteeMaster & ".PAN ,"
                 strSqlUnSalaryUpdate = strSqlUnSalaryUpdate & strTransTable & ".DeducteeStatus=" & strDeducteeMaster & ".Status  "
-                strSqlUnSalaryUpdate = strSqlUnSalaryUpdate & "From " & strDeducteeMaster
+                strSqlUnSalaryUpdate = strSqlUnSalaryUpdate & If(TaxPro_TDS.blnIsMySql, "", "From " & strDeducteeMaster)
                 strSqlUnSalaryUpdate = strSqlUnSalaryUpdate & " Where " & strTransTable & ".DeducteeName = " & strDeducteeMaster & ".DeducteeName   and "
                 strSqlUnSalaryUpdate = strSqlUnSalaryUpdate & strTransTable & ".AssesseeNo = " & strDeducteeMaster & ".AssesseeNo   "
                 strSqlUnSalaryUpdate = strSqlUnSalaryUpdate & "And " & strDeducteeMaster & ".FormNo ='27Q'   And " & strTransTable & ".AssesseeNo =" & lblAssesseeNo.Text
@@ -454,7 +454,7 @@ err_Renamed:
             End If
         End If
         LoadAllTransaction(False)
-        MsgBox("PAN and Status Updated Successfully from Deductee Master.")
+        If strID <> "" Then MsgBox("PAN and Status Updated Successfully from Deductee Master.")
     End Sub
 
     Private Function ToNumericIDList(ByVal strID As String) As String

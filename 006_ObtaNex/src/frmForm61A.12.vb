@@ -521,10 +521,14 @@ Errhand:
     End Sub
 
     ''' <summary>
-    ''' MaskInputRejected fires only when the mask rejects a keystroke, so accepted edits to this
-    ''' box do not set the flag.
+    ''' MaskInputRejected fires only when the mask rejects a keystroke; accepted edits to this
+    ''' box set the flag through TextChanged below.
     ''' </summary>
     Private Sub mskCITLetterDate_MaskInputRejected(ByVal sender As Object, ByVal e As System.Windows.Forms.MaskInputRejectedEventArgs) Handles mskCITLetterDate.MaskInputRejected
+        blnForm61AChanged = True
+    End Sub
+
+    Private Sub mskCITLetterDate_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles mskCITLetterDate.TextChanged
         blnForm61AChanged = True
     End Sub
 
@@ -548,6 +552,10 @@ Errhand:
         blnForm61AChanged = True
     End Sub
 
+    Private Sub mskOriginalRRDate_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles mskOriginalRRDate.TextChanged
+        blnForm61AChanged = True
+    End Sub
+
     Private Sub txtPreviousRRRNumber_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtPreviousRRRNumber.Enter
         txtPreviousRRRNumber.SelectAll()
     End Sub
@@ -557,6 +565,10 @@ Errhand:
     End Sub
 
     Private Sub mskPreviousRRRDate_MaskInputRejected(ByVal sender As Object, ByVal e As System.Windows.Forms.MaskInputRejectedEventArgs) Handles mskPreviousRRRDate.MaskInputRejected
+        blnForm61AChanged = True
+    End Sub
+
+    Private Sub mskPreviousRRRDate_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles mskPreviousRRRDate.TextChanged
         blnForm61AChanged = True
     End Sub
 
@@ -589,6 +601,10 @@ Errhand:
     End Sub
 
     Private Sub txtDate_MaskInputRejected(ByVal sender As Object, ByVal e As System.Windows.Forms.MaskInputRejectedEventArgs) Handles txtDate.MaskInputRejected
+        blnForm61AChanged = True
+    End Sub
+
+    Private Sub txtDate_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDate.TextChanged
         blnForm61AChanged = True
     End Sub
 

@@ -49,6 +49,7 @@ Partial Public Class frmITR1
         Dim Outputfile As String = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "\ITR1_2016-6.pdf"
 
         Dim reader As New iTextSharp.text.pdf.PdfReader(Sourcefile)
+        On Error GoTo L1
         ' The output page takes page 1's size even though page 6 is the one imported.
         Dim objSize As iTextSharp.text.Rectangle = reader.GetPageSizeWithRotation(1)
         Dim doc As New iTextSharp.text.Document(objSize)
@@ -104,7 +105,9 @@ Partial Public Class frmITR1
             ' The text from column 2 may wrap. It is laid out in a box 107 points wide (x 117 to
             ' 224), starting 14 points above the row's baseline, with 10-point leading.
             variable_col_text.SetSimpleColumn(p1, 117, Y + 14, 224, 0, 10, Element.ALIGN_LEFT)
+            cb.EndText()
             variable_col_text.Go()
+            cb.BeginText()
 
             cb.SetFontAndSize(pdfFont, 7.5)
             strText = sprTDS2_Sheet1.Cells(i, 3).Text
@@ -172,6 +175,13 @@ Partial Public Class frmITR1
         cb.EndText()
         doc.Close()
         fs.Close()
+        reader.Close()
+        Exit Sub
+L1:
+        Dim ex As Exception = Err.GetException()
+        If fs IsNot Nothing Then fs.Close()
+        reader.Close()
+        Throw ex
     End Sub
 #End Region
 
@@ -184,6 +194,7 @@ Partial Public Class frmITR1
         Dim reader As iTextSharp.text.pdf.PdfReader = Nothing
         Dim copyDoc As iTextSharp.text.Document = Nothing
         Dim copy As iTextSharp.text.pdf.PdfCopy = Nothing
+        Dim outStream As FileStream = Nothing
         Dim importedPage As iTextSharp.text.pdf.PdfImportedPage = Nothing
         Dim k As Short
 
@@ -211,7 +222,8 @@ Partial Public Class frmITR1
         copyDoc = New iTextSharp.text.Document(reader.GetPageSizeWithRotation(1))
 
         ' Create copy instance
-        copy = New iTextSharp.text.pdf.PdfCopy(copyDoc, New FileStream(Outputfile, FileMode.Create))
+        outStream = New FileStream(Outputfile, FileMode.Create)
+        copy = New iTextSharp.text.pdf.PdfCopy(copyDoc, outStream)
 
         ' Open document
         copyDoc.Open()
@@ -223,6 +235,7 @@ Partial Public Class frmITR1
         Next
 
         reader.Close()
+        reader = Nothing
 
         ' Pieces 2 to 5 are optional and skipped when absent. The ones present are appended after
         ' piece 1 in number order.
@@ -242,6 +255,7 @@ Partial Public Class frmITR1
                 Next
 
                 reader.Close()
+                reader = Nothing
             End If
         Next
 
@@ -265,6 +279,8 @@ L0:
         Exit Sub
 L1:
         MsgBox("ExtractAndMergeForm : " & Err.Description)
+        If outStream IsNot Nothing Then outStream.Close()
+        If reader IsNot Nothing Then reader.Close()
         ' Resume L0 clears the error and leaves the sub.
         Resume L0
     End Sub
@@ -280,6 +296,7 @@ L1:
         Dim reader As iTextSharp.text.pdf.PdfReader = Nothing
         Dim copyDoc As iTextSharp.text.Document = Nothing
         Dim copy As iTextSharp.text.pdf.PdfCopy = Nothing
+        Dim outStream As FileStream = Nothing
         Dim importedPage As iTextSharp.text.pdf.PdfImportedPage = Nothing
         Dim k As Short
 
@@ -305,7 +322,8 @@ L1:
         copyDoc = New iTextSharp.text.Document(reader.GetPageSizeWithRotation(1))
 
         ' Create copy instance
-        copy = New iTextSharp.text.pdf.PdfCopy(copyDoc, New FileStream(Outputfile, FileMode.Create))
+        outStream = New FileStream(Outputfile, FileMode.Create)
+        copy = New iTextSharp.text.pdf.PdfCopy(copyDoc, outStream)
 
         ' Open document
         copyDoc.Open()
@@ -317,6 +335,7 @@ L1:
         Next
 
         reader.Close()
+        reader = Nothing
 
         ' Pieces 2 to 6 are optional. Piece 6 is the file written by PopulateITRAY2016Page6.
         For k = 2 To 6
@@ -335,6 +354,7 @@ L1:
                 Next
 
                 reader.Close()
+                reader = Nothing
             End If
         Next
 
@@ -356,6 +376,8 @@ L0:
         Exit Sub
 L1:
         MsgBox("ExtractAndMergeFormAY2016 : " & Err.Description)
+        If outStream IsNot Nothing Then outStream.Close()
+        If reader IsNot Nothing Then reader.Close()
         Resume L0
     End Sub
 

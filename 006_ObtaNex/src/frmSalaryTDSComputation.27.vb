@@ -158,10 +158,9 @@ L1:
         ' becomes C:\OUT\ABC.zip.
         strZipFilePath = strFVUFilePath.ToUpper.Replace(".FVU", ".zip")
 
-        ' An existing zip is kept as is. The method returns before the timer is disabled and
-        ' before btnF10_Click runs.
+        ' An existing zip is removed so the archive is rebuilt from the current return file.
         If System.IO.File.Exists(strZipFilePath) Then
-            Exit Sub
+            System.IO.File.Delete(strZipFilePath)
         End If
 
         fIn = New FileStream(strOutFilePath, FileMode.Open, FileAccess.Read)
@@ -187,6 +186,9 @@ L1:
 L0:
         Exit Sub
 L1:
+        ' The streams opened before the failure are closed, so the files are not left locked.
+        If fIn IsNot Nothing Then fIn.Close()
+        If fOut IsNot Nothing Then fOut.Close()
         MsgBox("frmSalaryTDSComputation - GenerateZIPFile :" & vbCrLf & Err.Description)
         Resume L0
     End Sub

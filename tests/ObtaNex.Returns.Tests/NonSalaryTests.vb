@@ -46,4 +46,56 @@ Public Class NonSalaryTests
         Ui.Run(Sub() Click(f, "btnF9_Click"))
         Assert.Equal({"Your License Version Expired. Contact Bluefield Tax Software Co."}, Ui.Messages)
     End Sub
+
+    ' A first quarter saved as an Original return with its challan, then the Revised return
+    ' chosen: the challan list shows only the Revised return's challans (none yet), with no row
+    ' left over from the Original one.
+    <Fact>
+    Public Sub Form26Q_RevisedReturnListsNoOriginalChallan()
+        NewAssessee()
+        Save26QQuarter()
+        Dim f = OpenForm("frmNonSalaryTDS")
+        Ui.Messages.Clear()
+        Dim shown = Ui.Run(Function()
+                               Dim ch = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprChallan_Sheet1")
+                               Dim before = ch.Cells(0, 13).Text
+                               Field(Of ComboBox)(f, "cboReturnType").SelectedIndex = 1
+                               Return {before, ch.Cells(0, 13).Text, CStr(Field(Of ComboBox)(f, "cboChallanID").Items.Count)}
+                           End Function)
+        Assert.Equal({"00017", "", "2"}, shown)
+        Assert.Empty(Ui.Messages)
+    End Sub
+
+    ' A deductee whose PAN was typed wrongly in the return takes the PAN and status kept for
+    ' the same name in the deductee master (MySQL too).
+    <Fact>
+    Public Sub Form26Q_PANAndStatusUpdatedFromDeducteeMaster()
+        Dim no = NewAssessee()
+        Ui.Messages.Clear()
+        Ui.Run(Sub() Click(List(), "lbl26Q1_Click"))
+        Dim f = OpenForm("frmNonSalaryTDS")
+        Dim fy = Ui.Run(Function() Field(Of Control)(f, "lblFY").Text)
+        Ui.Run(Sub()
+                   Click(f, "picMaster_Click")
+                   Field(Of Control)(f, "txtName").Text = "SUPPLIER TWO"
+                   Field(Of Control)(f, "txtDeducteePAN").Text = "AAAPT5678T"
+                   Field(Of ComboBox)(f, "cboDeducteeStatus").SelectedIndex = 0
+                   Click(f, "btnSaveDeductee_Click")
+                   Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprEntry_Sheet1")
+                   sheet.Cells(2, 1).Value = "SUPPLIER TWO"
+                   sheet.Cells(4, 5).Value = "AAAPT1111T"
+                   sheet.Cells(0, 1).Value = "15/05/" & fy.Substring(0, 4)
+                   sheet.Cells(1, 1).Value = "15/05/" & fy.Substring(0, 4)
+                   sheet.Cells(3, 1).Value = "Payment of contractors and sub contractors u/s -194C"
+                   sheet.Cells(4, 1).Value = 50000
+                   sheet.Cells(3, 3).Value = 1000
+                   Click(f, "btnF5_Click")
+                   Click(f, "btnF6_Click")
+                   Click(f, "UpdatePANForToolStripMenuItem_Click")
+               End Sub)
+        Dim status = CStr(Sql("Select Status From TDS_DeducteeDetails Where AssesseeNo=" & no & " And DeducteeName='SUPPLIER TWO'"))
+        Assert.Equal("AAAPT5678T|" & status, CStr(Sql("Select Concat(PAN,'|',IfNull(DeducteeStatus,'')) From `TDS_NonSalaryTDSTransaction_" & fy & "` Where AssesseeNo=" & no & " And DeducteeName='SUPPLIER TWO'")))
+        Assert.Equal({"Do you want to Update PAN and Status as per the Name from Deductee Master for all record for selected criterion.",
+                      "PAN and Status Updated Successfully from Deductee Master."}, Ui.Messages)
+    End Sub
 End Class
