@@ -326,6 +326,15 @@ L1:
         End If
     End Sub
 
+    ''' <summary>Marks every row of the table as new and writes it through UpdateDataSet, so rows
+    ''' read before a delete can be put back.</summary>
+    Public Shared Function RestoreRows(ByVal strsql As String, ByVal dtRows As DataTable) As Boolean
+        For Each drRow As DataRow In dtRows.Rows
+            drRow.SetAdded()
+        Next
+        Return UpdateDataSet(strsql, dtRows)
+    End Function
+
     '----When for the Grid Using the Datatable and to save that-----
     ''' <summary>Reports its own error, and returns True only when the table was written.</summary>
     Public Shared Function UpdateDataSet(ByVal strsql As String, ByVal dtDataTable As DataTable) As Boolean

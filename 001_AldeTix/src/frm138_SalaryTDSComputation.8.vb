@@ -206,12 +206,7 @@ Partial Public Class frm138_SalaryTDSComputation
 
         dtDeductor.Rows.Add(dr1)
         ' If the new row cannot be written, the rows read before the delete are written back.
-        If UpdateDataSet(strSQL, dtDeductor) = False Then
-            For Each drOld As DataRow In dtOld.Rows
-                drOld.SetAdded()
-            Next
-            UpdateDataSet(strSQL, dtOld)
-        End If
+        If UpdateDataSet(strSQL, dtDeductor) = False Then Connect.RestoreRows(strSQL, dtOld)
 
     End Sub
 

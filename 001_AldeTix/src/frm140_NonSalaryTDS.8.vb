@@ -73,12 +73,7 @@ Partial Public Class frm140_NonSalaryTDS
         ' The row is new, so UpdateDataSet has to insert it.
         dt.Rows.Add(dr)
         ' If it cannot be written, the rows read before the delete are written back.
-        If Connect.UpdateDataSet(strSql, dt) = False Then
-            For Each drOld As DataRow In dtOld.Rows
-                drOld.SetAdded()
-            Next
-            Connect.UpdateDataSet(strSql, dtOld)
-        End If
+        If Connect.UpdateDataSet(strSql, dt) = False Then Connect.RestoreRows(strSql, dtOld)
     End Sub
 
     ''' <summary>

@@ -106,12 +106,7 @@ Partial Public Class frm143_NonSalaryTCS
         rowMain("ConsolidateHashCode") = txtConsolidateHash.Text
         tblEntry.Rows.Add(rowMain)
         ' If the new row cannot be written, the rows read before the delete are written back.
-        If UpdateDataSet(strSQL, tblEntry) = False Then
-            For Each rowOld As DataRow In tblOld.Rows
-                rowOld.SetAdded()
-            Next
-            UpdateDataSet(strSQL, tblOld)
-        End If
+        If UpdateDataSet(strSQL, tblEntry) = False Then Connect.RestoreRows(strSQL, tblOld)
 
 Exit_Handler:
         Exit Sub

@@ -93,12 +93,7 @@ Partial Public Class frm144_NonSalaryNonResidence
 
         dt.Rows.Add(myrow)
         ' If the new row cannot be written, the rows read before the delete are written back.
-        If Connect.UpdateDataSet(strsql, dt) = False Then
-            For Each drOld As DataRow In dtOld.Rows
-                drOld.SetAdded()
-            Next
-            Connect.UpdateDataSet(strsql, dtOld)
-        End If
+        If Connect.UpdateDataSet(strsql, dt) = False Then Connect.RestoreRows(strsql, dtOld)
 
     End Sub
     ''' <summary>

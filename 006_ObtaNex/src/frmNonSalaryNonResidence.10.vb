@@ -94,12 +94,7 @@ Partial Public Class frmNonSalaryNonResidence
         oRow("PreviousReceiptNo") = txtPreviousReceiptNo.Text
         oRow("ConsolidateHashCode") = txtConsolidateHash.Text
         RS.Rows.Add(oRow)
-        If Connect.UpdateDataSet(strSQL, RS) = False Then
-            For Each drOld As DataRow In dtOld.Rows
-                drOld.SetAdded()
-            Next
-            Connect.UpdateDataSet(strSQL, dtOld)
-        End If
+        If Connect.UpdateDataSet(strSQL, RS) = False Then Connect.RestoreRows(strSQL, dtOld)
     End Sub
 
     ''' <summary>

@@ -116,10 +116,7 @@ ER:
     End Sub
     Private Sub RestoreDeductorRows(ByVal TmpSQL As String, ByVal TmpOld As DataTable)
         Try
-            For Each TmpOldRow As DataRow In TmpOld.Rows
-                TmpOldRow.SetAdded()
-            Next
-            Call UpdateDataSet(TmpSQL, TmpOld)
+            Call Connect.RestoreRows(TmpSQL, TmpOld)
         Catch ex As Exception
             MsgBox("Error at frmNonSalaryTCS : RestoreDeductorRows " & vbNewLine & ex.Message, MsgBoxStyle.Information)
         End Try

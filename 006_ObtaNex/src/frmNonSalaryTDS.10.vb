@@ -103,10 +103,7 @@ ErrPart:
     End Sub
     Private Sub RestoreDeductorRows(ByVal strSQL As String, ByVal daOldInfo As DataTable)
         Try
-            For Each drOld As DataRow In daOldInfo.Rows
-                drOld.SetAdded()
-            Next
-            UpdateDataSet(strSQL, daOldInfo)
+            Connect.RestoreRows(strSQL, daOldInfo)
         Catch ex As Exception
             MsgBox("Error at frmNonSalaryTDS : RestoreDeductorRows " & vbCrLf & ex.Message, MsgBoxStyle.Information)
         End Try
