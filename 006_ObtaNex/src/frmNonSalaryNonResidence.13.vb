@@ -19,8 +19,8 @@ Partial Public Class frmNonSalaryNonResidence
         Dim strSql As String = ""
         Dim dt As New DataTable
         ' Quote-safe copies of the branch and section texts used in the queries below
-        Dim cboBranch As New FilterText(EscapeSqlText(Me.cboBranch.Text))
-        Dim cboSection As New FilterText(EscapeSqlText(Me.cboSection.Text))
+        Dim cboBranch As New FilterText(SqlText(Me.cboBranch.Text))
+        Dim cboSection As New FilterText(SqlText(Me.cboSection.Text))
 
         If blnIsMySql = False Then
             tableName = "[TDS_NonResidentTDSTransaction_" & lblFY.Text & "]"
@@ -1036,12 +1036,6 @@ Partial Public Class frmNonSalaryNonResidence
         CalculateTDSAndChallanTotal()
 
     End Sub
-
-    Private Function EscapeSqlText(ByVal strValue As String) As String
-        If strValue Is Nothing Then Return ""
-        If blnIsMySql Then strValue = strValue.Replace("\", "\\")
-        Return strValue.Replace("'", "''")
-    End Function
 
     Private Class FilterText
         Public ReadOnly Text As String

@@ -17,8 +17,8 @@ Partial Public Class frmNonSalaryTCS
         Dim SQLstr As String = ""
         Dim dt As New DataTable
         ' Quote-safe copies of the branch and section texts used in the queries below
-        Dim cboBranch As New FilterText(EscapeSqlText(Me.cboBranch.Text))
-        Dim cboSection As New FilterText(EscapeSqlText(Me.cboSection.Text))
+        Dim cboBranch As New FilterText(SqlText(Me.cboBranch.Text))
+        Dim cboSection As New FilterText(SqlText(Me.cboSection.Text))
         If Not blnIsMySql Then
             strTransactionTable = "[TDS_NonSalaryTCSTransaction_" & lblFY.Text & "]"
         Else
@@ -1015,12 +1015,6 @@ PROC_ERR:
         MsgBox("Error at frmNonSalaryTCS : LoadAllTransaction " & vbCrLf & Err.Description, MsgBoxStyle.Information)
         Resume PROC_EXIT
     End Sub
-
-    Private Function EscapeSqlText(ByVal strValue As String) As String
-        If strValue Is Nothing Then Return ""
-        If blnIsMySql Then strValue = strValue.Replace("\", "\\")
-        Return strValue.Replace("'", "''")
-    End Function
 
     Private Class FilterText
         Public ReadOnly Text As String

@@ -14,8 +14,8 @@ Partial Public Class frmNonSalaryTDS
 
         Dim sql1, sql2 As String
         ' Quote-safe copies of the branch and section texts used in the queries below
-        Dim cboBranch As New FilterText(EscapeSqlText(Me.cboBranch.Text))
-        Dim cboSection As New FilterText(EscapeSqlText(Me.cboSection.Text))
+        Dim cboBranch As New FilterText(SqlText(Me.cboBranch.Text))
+        Dim cboSection As New FilterText(SqlText(Me.cboSection.Text))
         If cboReturnType.Text = "Original" Then
             sql1 = "ID,'',DeducteeName,PAN,PaymentDate,DeductionDate,TDSSection,Rate,ManualRate,AmountPaid,TDS,Surcharge,EduCess,TotalTDS,AmtAfterTDS,ReasonForDeduction,CertNo," &
                     "ChallanStatus,TagedChallanID,DeducteeCode,NatureOfPayment,'','','','','','','','','',DeducteeRecNo,PANFlag,'',ReturnSecCode,SurchargeApplicable,Branch,AmtSec194N,AmtSec194NF20L,AmtSec194NF1Crore,AmtSec194N3Crore,AmtSec194NF20L3Crore,AmtSec194NFT3Crore,'' "
@@ -1336,12 +1336,6 @@ L37:
         Resume L36
 
     End Sub
-
-    Private Function EscapeSqlText(ByVal strValue As String) As String
-        If strValue Is Nothing Then Return ""
-        If blnIsMySql Then strValue = strValue.Replace("\", "\\")
-        Return strValue.Replace("'", "''")
-    End Function
 
     Private Class FilterText
         Public ReadOnly Text As String
