@@ -271,7 +271,7 @@ Partial Class frmNonSalaryTDS
         Me.sprEntry_Sheet1.Cells.Get(0, 5).CellType = NumberCellType10
         Me.sprEntry_Sheet1.Cells.Get(0, 5).Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold)
         Me.sprEntry_Sheet1.Cells.Get(0, 5).ForeColor = System.Drawing.Color.Purple
-        Me.sprEntry_Sheet1.Cells.Get(0, 5).Formula = "R[3]C[-2]+R[4]C[-2]+R[6]C[-2]"
+        Me.sprEntry_Sheet1.Cells.Get(0, 5).Formula = "R[3]C[-2]+R[4]C[-2]+R[5]C[-2]"
         Me.sprEntry_Sheet1.Cells.Get(0, 5).Locked = True
         Me.sprEntry_Sheet1.Cells.Get(0, 5).Value = 0.0R
         Me.sprEntry_Sheet1.Cells.Get(0, 6).Value = "Trans ID"
