@@ -21,8 +21,8 @@ Partial Public Class frmPANCorrectionForm
         putValues(ReportToView, txtMotherLastName.Text.ToUpper, 25, "txtR", 1)
         ' The mother's last, first and middle names share txtR, starting at positions 1, 26 and
         ' 51.
-        putValues(ReportToView, txtMotherFirstName.Text.ToUpper, 25, "txtR", 26)
-        putValues(ReportToView, txtMotherMiddleName.Text.ToUpper, 25, "txtR", 51)
+        putValues(ReportToView, txtMotherFirstName.Text.ToUpper, 50, "txtR", 26)
+        putValues(ReportToView, txtMotherMiddleName.Text.ToUpper, 75, "txtR", 51)
         putValues(ReportToView, mskDOB.Text.ToUpper, 8, "txtH", 1)
         putValues(ReportToView, txtOffName.Text.ToUpper, 25, "txtI", 1)
         putValues(ReportToView, txtOffFlat.Text.ToUpper, 25, "txtJ", 1)
@@ -467,8 +467,6 @@ L1:
             "[Chk12] [tinyint] NULL," &
             "CONSTRAINT [PK_" & strTable &
             "] PRIMARY KEY CLUSTERED ( [ID] Asc )WITH (PAD_INDEX  = OFF, STATISTICS_NORECOMPUTE  = OFF, IGNORE_DUP_KEY = OFF, ALLOW_ROW_LOCKS  = ON, ALLOW_PAGE_LOCKS  = ON) ON [PRIMARY]) ON [PRIMARY]"
-
-            Connect.RunSql(strSQL)
 
             Connect.RunSql(strSQL)
         Else
