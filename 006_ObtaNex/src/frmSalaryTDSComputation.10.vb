@@ -138,6 +138,7 @@ Err_Renamed:
         ' The filter must stay identical to the select below. The delete is what keeps at most
         ' one row per key, because the new row is added without any match on existing ones.
         strSql = "Delete From TDS_Computation_DeductorInfo  Where AssesseeNo =" & CLng(Val(lblAssesseeNo.Text)) & " And FY='" & SqlText(lblFY.Text) & "' And Form ='24Q'   And ReturnType='" & SqlText(cboReturnType.Text) & "' And Quarter ='" & SqlText(cboQuarter.Text) & "'"
+        Dim dtOld As DataTable = Connect.GetTable(Replace(strSql, "Delete From", "Select * From"))
         Connect.RunSql(strSql)
         ' After the delete, this select returns no rows. It is used for the table's column
         ' layout, so NewRow gets every column the table has.
@@ -216,7 +217,8 @@ Err_Renamed:
         drow("ConsolidateHashCode") = txtConsolidateHash.Text
         dtCarryForwarded.Rows.Add(drow)
 
-        dtCarryForwarded = Connect.GetTable(strSql)
+        ' If the new row cannot be written, the rows read before the delete are written back.
+        If Connect.UpdateDataSet(strSql, dtCarryForwarded) = False Then Connect.RestoreRows(strSql, dtOld)
 
 Exit_Here:
         Exit Sub
@@ -369,11 +371,11 @@ Err_Renamed:
         If blnIsMySql = False Then
             ' On SQL Server the name is left bare, because it is compared with sys.Tables.name
             ' and then wrapped in brackets for the CREATE.
-            strTableName = ("TDS_SalaryTDSTransaction_" & lblFY.Text) & ""
+            strTableName = (strTableName) & ""
         Else
             ' On MySQL the whole name is backquoted, so FY text with characters such as "-"
             ' still forms a valid identifier.
-            strTableName = "`TDS_SalaryTDSTransaction_" & lblFY.Text & "`"
+            strTableName = "`" & strTableName & "`"
         End If
 
         If blnIsMySql = False Then
