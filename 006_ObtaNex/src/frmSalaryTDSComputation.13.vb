@@ -83,6 +83,7 @@ L1:
         Dim strSQL As String
         Dim strFields As String
         Dim strTable As String
+        Dim rsOpen As System.Data.IDataReader = Nothing
 
         ' The connection and the per-year transaction table are checked before the SELECT so that
         ' it targets an existing table.
@@ -130,6 +131,7 @@ L1:
             Dim rsCheck As SqlClient.SqlDataReader
 
             rsCheck = Connect.GetReader(strSQL)
+            rsOpen = rsCheck
             If rsCheck.Read Then
 
                 ' UpdationMode is only shown for revised returns; for other return types the combo
@@ -194,6 +196,7 @@ L1:
         Else
             Dim rsCheck As MySqlDataReader
             rsCheck = Connect.GetReaderMysql(strSQL)
+            rsOpen = rsCheck
             If rsCheck.Read Then
 
                 If cboReturnType.Text = "Revised" Then
@@ -252,6 +255,7 @@ L1:
 L0:
         Exit Sub
 L1:
+        If rsOpen IsNot Nothing Then rsOpen.Close()
         MsgBox("Error at frmSalaryTDSComputation : ShowTransaction " & vbCrLf & Err.Description, MsgBoxStyle.Information)
         Resume L0
     End Sub
