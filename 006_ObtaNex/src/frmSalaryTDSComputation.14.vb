@@ -207,7 +207,7 @@ Partial Public Class frmSalaryTDSComputation
 
             End If
             If strTagedChallanID <> "" Then
-                strSql = "Select * From " & strTableName & " Where AssesseeNo =" & lblAssesseeNo.Text & " And FY = '" & lblFY.Text & "'  And Quarter ='" & cboQuarter.Text & "' And ReturnType ='" & cboReturnType.Text & "' And FormType ='24Q'  And ChallanID NOT IN(" & strTagedChallanID & ")"
+                strSql = "Select * From " & strTableName & " Where AssesseeNo =" & lblAssesseeNo.Text & " And FY = '" & lblFY.Text & "'" & IIf(cboQuarter.Text = "All", "", "  And Quarter ='" & cboQuarter.Text & "'") & " And ReturnType ='" & cboReturnType.Text & "' And FormType ='24Q'  And ChallanID NOT IN(" & strTagedChallanID & ")"
             Else
                 If cboQuarter.Text = "All" Then
                     strSql = "Select * From " & strTableName & " Where AssesseeNo =" & lblAssesseeNo.Text & " And FY = '" & lblFY.Text & "' And ReturnType ='" & cboReturnType.Text & "' And FormType ='24Q'"
@@ -339,6 +339,8 @@ Partial Public Class frmSalaryTDSComputation
                 strSql = "Select * From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And FY = '" & lblFY.Text & "' And Quarter ='" & cboQuarter.Text & "'And ReturnType ='" & cboReturnType.Text & "' And FormType='24Q'"
             End If
 
+            sprChallan_Sheet1.RowCount = 0
+            sprChallan_Sheet1.RowCount = 20
             i = 0
             If blnIsMySql = False Then
                 Dim rsChallan As SqlClient.SqlDataReader
