@@ -62,7 +62,7 @@ Partial Public Class frmSalaryTDSComputation
                         If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                             strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "'   "
                         Else
-                            strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "'  And Branch ='" & cboBranch.Text & "'  "
+                            strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "'  And Branch ='" & SqlText(cboBranch.Text) & "'  "
                         End If
 
 
@@ -70,7 +70,7 @@ Partial Public Class frmSalaryTDSComputation
                         If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                             strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "'  "
                         Else
-                            strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                            strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & SqlText(cboBranch.Text) & "'  "
                         End If
 
                     Case "Blank"
@@ -82,9 +82,9 @@ Partial Public Class frmSalaryTDSComputation
                             End If
                         Else
                             If TaxPro_TDS.blnIsMySql = False Then
-                                strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And ISNULL(PANFlag,'') ='' And Branch ='" & cboBranch.Text & "'  "
+                                strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And ISNULL(PANFlag,'') ='' And Branch ='" & SqlText(cboBranch.Text) & "'  "
                             Else
-                                strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And IfNULL(PANFlag,'') ='' And Branch ='" & cboBranch.Text & "'  "
+                                strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And IfNULL(PANFlag,'') ='' And Branch ='" & SqlText(cboBranch.Text) & "'  "
                             End If
                         End If
 
@@ -97,13 +97,13 @@ Partial Public Class frmSalaryTDSComputation
                         If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                             strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "'   "
                         Else
-                            strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "'  And Branch ='" & cboBranch.Text & "'  "
+                            strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "'  And Branch ='" & SqlText(cboBranch.Text) & "'  "
                         End If
                     Case "Y", "N"
                         If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                             strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "'   "
                         Else
-                            strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                            strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & SqlText(cboBranch.Text) & "'  "
                         End If
 
                     Case "Blank"
@@ -115,9 +115,9 @@ Partial Public Class frmSalaryTDSComputation
                             End If
                         Else
                             If TaxPro_TDS.blnIsMySql = False Then
-                                strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
+                                strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & SqlText(cboBranch.Text) & "'  "
                             Else
-                                strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
+                                strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' And Branch ='" & SqlText(cboBranch.Text) & "'  "
                             End If
 
 
@@ -140,9 +140,9 @@ Partial Public Class frmSalaryTDSComputation
                                 End If
                             Else
                                 If TaxPro_TDS.blnIsMySql = False Then
-                                    strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                    strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And Branch ='" & SqlText(cboBranch.Text) & "'  "
                                 Else
-                                    strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                    strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And Branch ='" & SqlText(cboBranch.Text) & "'  "
                                 End If
                             End If
 
@@ -155,9 +155,9 @@ Partial Public Class frmSalaryTDSComputation
                                 End If
                             Else
                                 If TaxPro_TDS.blnIsMySql = False Then
-                                    strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                    strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & SqlText(cboBranch.Text) & "'  "
                                 Else
-                                    strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                    strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & SqlText(cboBranch.Text) & "'  "
                                 End If
 
 
@@ -171,9 +171,9 @@ Partial Public Class frmSalaryTDSComputation
                                 End If
                             Else
                                 If TaxPro_TDS.blnIsMySql = False Then
-                                    strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
+                                    strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & SqlText(cboBranch.Text) & "'  "
                                 Else
-                                    strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And IfNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
+                                    strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And IfNULL(PANFlag ,'')='' And Branch ='" & SqlText(cboBranch.Text) & "'  "
                                 End If
                             End If
                     End Select
@@ -183,14 +183,14 @@ Partial Public Class frmSalaryTDSComputation
                             If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                 strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "'  "
                             Else
-                                strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And Branch ='" & SqlText(cboBranch.Text) & "'  "
                             End If
 
                         Case "Y", "N"
                             If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                 strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "'  "
                             Else
-                                strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & SqlText(cboBranch.Text) & "'  "
                             End If
 
 
@@ -203,9 +203,9 @@ Partial Public Class frmSalaryTDSComputation
                                 End If
                             Else
                                 If TaxPro_TDS.blnIsMySql = False Then
-                                    strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
+                                    strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & SqlText(cboBranch.Text) & "'  "
                                 Else
-                                    strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
+                                    strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' And Branch ='" & SqlText(cboBranch.Text) & "'  "
                                 End If
                             End If
 
@@ -224,9 +224,9 @@ Partial Public Class frmSalaryTDSComputation
                                 End If
                             Else
                                 If TaxPro_TDS.blnIsMySql = False Then
-                                    strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "' "
+                                    strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And Branch ='" & SqlText(cboBranch.Text) & "' "
                                 Else
-                                    strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "' "
+                                    strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And Branch ='" & SqlText(cboBranch.Text) & "' "
                                 End If
 
 
@@ -242,9 +242,9 @@ Partial Public Class frmSalaryTDSComputation
 
                             Else
                                 If TaxPro_TDS.blnIsMySql = False Then
-                                    strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                    strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & SqlText(cboBranch.Text) & "'  "
                                 Else
-                                    strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                    strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & SqlText(cboBranch.Text) & "'  "
                                 End If
 
 
@@ -258,9 +258,9 @@ Partial Public Class frmSalaryTDSComputation
                                 End If
                             Else
                                 If TaxPro_TDS.blnIsMySql = False Then
-                                    strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'   "
+                                    strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & SqlText(cboBranch.Text) & "'   "
                                 Else
-                                    strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And IfNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'   "
+                                    strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And IfNULL(PANFlag ,'')='' And Branch ='" & SqlText(cboBranch.Text) & "'   "
                                 End If
 
                             End If
@@ -285,13 +285,13 @@ Partial Public Class frmSalaryTDSComputation
 
                                 End If
 
-                                strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "' "
+                                strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And Branch ='" & SqlText(cboBranch.Text) & "' "
                             End If
                         Case "Y", "N"
                             If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                 strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "'  "
                             Else
-                                strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'   "
+                                strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & SqlText(cboBranch.Text) & "'   "
                             End If
 
                         Case "Blank"
@@ -303,9 +303,9 @@ Partial Public Class frmSalaryTDSComputation
                                 End If
                             Else
                                 If TaxPro_TDS.blnIsMySql = False Then
-                                    strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'    "
+                                    strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & SqlText(cboBranch.Text) & "'    "
                                 Else
-                                    strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'    "
+                                    strSQLQuery = "Select " & strColumns & " From " & strTableName & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' And Branch ='" & SqlText(cboBranch.Text) & "'    "
                                 End If
                             End If
 
