@@ -107,6 +107,7 @@ L1:
             End If
             Dim PayDate As String
             PayDate = InputBox("Enter the Date in which you want to prepare Challan", "TaxPro e-TDS Corporate", Date.Today.ToString("dd/MM/yyyy"))
+            If PayDate = "" Then Exit Sub
             If IsDate(PayDate) = False Then
                 PayDate = Date.Today.ToString("dd/MM/yyyy")
             End If
@@ -126,7 +127,8 @@ L1:
                             TDSSection = sprTransDetails_Sheet1.Cells(i, 8).Text
                             MajorHead = "021-NonCompany"
                         End If
-                        If ChallanTransID1 = "" Then
+                        If Val(sprTransDetails_Sheet1.Cells(i, 18).Value) > 0 Then
+                        ElseIf ChallanTransID1 = "" Then
                             ChallanTransID1 = sprTransDetails_Sheet1.Cells(i, 0).Text
                         Else
                             ChallanTransID1 = ChallanTransID1 & ", " & sprTransDetails_Sheet1.Cells(i, 0).Text
@@ -164,7 +166,8 @@ L1:
                             TDSSection = sprTransDetails_Sheet1.Cells(intRow(i), 8).Text
                             MajorHead = "021-NonCompany"
                         End If
-                        If ChallanTransID1 = "" Then
+                        If Val(sprTransDetails_Sheet1.Cells(intRow(i), 18).Value) > 0 Then
+                        ElseIf ChallanTransID1 = "" Then
                             ChallanTransID1 = sprTransDetails_Sheet1.Cells(intRow(i), 0).Text
                         Else
                             ChallanTransID1 = ChallanTransID1 & ", " & sprTransDetails_Sheet1.Cells(intRow(i), 0).Text
@@ -349,6 +352,7 @@ L1:
             End If
         End If
         PayDate = InputBox("Enter the Date in which you want to prepare Challan", "TaxPro e-TDS Corporate", Date.Today.ToString("dd/MM/yyyy"))
+        If PayDate = "" Then Exit Sub
         If IsDate(PayDate) = False Then
             PayDate = Date.Today.ToString("dd/MM/yyyy")
         End If
