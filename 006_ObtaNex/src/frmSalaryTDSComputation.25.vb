@@ -73,10 +73,12 @@ Partial Class frmSalaryTDSComputation
         Report.SetCrText(Report.ReportToView, "txtName", txtDeductorName.Text)
 
         Dim Address As String
-        ' When a flat number is present, the premise is always appended after ", ".
+        ' When a flat number is present, a non-empty premise is appended after ", ".
         Address = txtFlatNo.Text
         If Address <> "" Then
-            Address = Address + ", " + txtPremise.Text
+            If txtPremise.Text <> "" Then
+                Address = Address + ", " + txtPremise.Text
+            End If
         Else
             Address = txtPremise.Text
         End If
