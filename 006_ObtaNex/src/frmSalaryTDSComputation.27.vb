@@ -53,6 +53,7 @@ L1:
         Dim strDeductorName As String
         If strCSIFile = "" Then Exit Sub
         stream = System.IO.File.OpenText(strCSIFile)
+        If stream Is Nothing Then Exit Sub
         ' Only the first non-empty line of the challan file is checked, because of the Exit Do
         ' below.
         Do While stream.EndOfStream <> True
