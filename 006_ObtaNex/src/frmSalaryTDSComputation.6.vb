@@ -33,7 +33,7 @@ Partial Public Class frmSalaryTDSComputation
             End If
 
             ' For government deductor types, a challan file is needed only when some challan
-            ' row has column 9 blank or starting with "C". If no row does, strCINFilePath
+            ' row has column 11 blank or starting with "C". If no row does, strCINFilePath
             ' keeps whatever value it held before.
             If cboDeductorType.Text = "Central Government" Or cboDeductorType.Text = "State Government" Then
                 blndGenerate = False
@@ -41,10 +41,10 @@ Partial Public Class frmSalaryTDSComputation
                 For N = 0 To sprChallan_Sheet1.NonEmptyRowCount - 1
                     ' Blank is tested first so that Substring(0, 1) on the next branch always
                     ' has at least one character.
-                    If sprChallan_Sheet1.Cells(N, 9).Text.Trim = "" Then
+                    If sprChallan_Sheet1.Cells(N, 11).Text.Trim = "" Then
                         blndGenerate = True
                         Exit For
-                    ElseIf sprChallan_Sheet1.Cells(N, 9).Text.Substring(0, 1) = "C" Then
+                    ElseIf sprChallan_Sheet1.Cells(N, 11).Text.Substring(0, 1) = "C" Then
                         blndGenerate = True
                         Exit For
                     End If
@@ -303,7 +303,7 @@ Partial Public Class frmSalaryTDSComputation
                 challanID = Val(sprChallan_Sheet1.Cells(S, 1).Value)
                 ' This count supplies the CD record's tagged-payments field for the challan in
                 ' sheet column 1.
-                strSQL = "Select Count(*) as TDSRowCount From " & strTransactionTable & "  Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And TagedChallanID = " & challanID & ""
+                strSQL = "Select Count(*) as TDSRowCount From " & strTransactionTable & "  Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And TagedChallanID = " & challanID & " And ReturnType='" & cboReturnType.Text.Replace("'", "''") & "'"
                 If blnIsMySql = False Then
                     tmprdr = GetReader(strSQL)
                     If tmprdr.Read Then
@@ -496,7 +496,7 @@ Partial Public Class frmSalaryTDSComputation
 
                         ' The PAN is trimmed and followed by one empty field.
                         strStr = strStr & Trim(IIf(IsDBNull(tmprdr("PAN")), "", tmprdr("PAN"))) & "^" & "^"
-                        Select Case Trim(IIf(IsDBNull(tmprdr("PAN")), "", tmprdr("PAN"))) & "^" & "^"
+                        Select Case Trim(IIf(IsDBNull(tmprdr("PAN")), "", tmprdr("PAN")))
                             Case "PANAPPLIED", "PANINVALID", "PANNOTAVBL"
                                 strStr = strStr & Trim(IIf(IsDBNull(tmprdr("PAN")), "", tmprdr("PAN"))) & "^"
                             Case Else
@@ -595,7 +595,7 @@ Partial Public Class frmSalaryTDSComputation
                         End If
 
                         strStr = strStr & Trim(IIf(IsDBNull(tmprdrmy("PAN")), "", tmprdrmy("PAN"))) & "^" & "^"
-                        Select Case Trim(IIf(IsDBNull(tmprdrmy("PAN")), "", tmprdrmy("PAN"))) & "^" & "^"
+                        Select Case Trim(IIf(IsDBNull(tmprdrmy("PAN")), "", tmprdrmy("PAN")))
                             Case "PANAPPLIED", "PANINVALID", "PANNOTAVBL"
                                 strStr = strStr & Trim(IIf(IsDBNull(tmprdrmy("PAN")), "", tmprdrmy("PAN"))) & "^"
                             Case Else
