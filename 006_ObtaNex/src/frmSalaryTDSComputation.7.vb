@@ -26,11 +26,11 @@ Partial Public Class frmSalaryTDSComputation
             If cboDeductorType.Text = "Central Government" Or cboDeductorType.Text = "State Government" Then
                 Dim blnFileNotContains As Boolean = False
                 For lngCounter As Integer = 0 To sprChallan_Sheet1.NonEmptyRowCount - 1
-                    If sprChallan_Sheet1.Cells(lngCounter, 9).Text.Trim = "" Then
+                    If sprChallan_Sheet1.Cells(lngCounter, 11).Text.Trim = "" Then
                         blnFileNotContains = True
                         Exit For
                     Else
-                        If sprChallan_Sheet1.Cells(lngCounter, 9).Text.Substring(0, 1) = "C" Then
+                        If sprChallan_Sheet1.Cells(lngCounter, 11).Text.Substring(0, 1) = "C" Then
                             blnFileNotContains = True
                             Exit For
                         End If
@@ -244,7 +244,7 @@ Partial Public Class frmSalaryTDSComputation
             For lngRow = 0 To sprChallan_Sheet1.NonEmptyRowCount - 1
 
                 Dim lngChallanID As Long = Val(sprChallan_Sheet1.Cells(lngRow, 1).Value)
-                strSql = "Select Count(*) as TDSRowCount From " & strTableNameTDSTransactions & "  Where AssesseeNo = " & lblAssesseeNo.Text & " And TagedChallanID = " & lngChallanID & ""
+                strSql = "Select Count(*) as TDSRowCount From " & strTableNameTDSTransactions & "  Where AssesseeNo = " & lblAssesseeNo.Text & " And TagedChallanID = " & lngChallanID & " And ReturnType = '" & cboReturnType.Text & "'"
                 Dim lngTDSRowCount As Long
                 If Not blnIsMySql Then
                     Dim oSqlDr As SqlDataReader = GetReader(strSql)
@@ -383,7 +383,7 @@ Partial Public Class frmSalaryTDSComputation
                             strSplit = strSplit & IIf(IsDBNull(oSqlDr("EmpRefNo")) = True, "", oSqlDr("EmpRefNo")) & Separator & Separator & Separator
                         End If
                         strSplit = strSplit & Trim(IIf(IsDBNull(oSqlDr("PAN")) = True, "", oSqlDr("PAN"))) & Separator & Separator ' Modified Ver 6.2
-                        Dim strPANRemark As String = Trim(IIf(IsDBNull(oSqlDr("PAN")) = True, "", oSqlDr("PAN"))) & Separator & Separator ' Modified Ver 6.2
+                        Dim strPANRemark As String = Trim(IIf(IsDBNull(oSqlDr("PAN")) = True, "", oSqlDr("PAN"))) ' Modified Ver 6.2
                         If strPANRemark <> "PANAPPLIED" AndAlso strPANRemark <> "PANINVALID" AndAlso strPANRemark <> "PANNOTAVBL" Then ' Modified Ver 6.2
                             strSplit = strSplit & Separator
                         Else
@@ -465,7 +465,7 @@ Partial Public Class frmSalaryTDSComputation
                             strSplit = strSplit & IIf(IsDBNull(oSqlDr("EmpRefNo")) = True, "", oSqlDr("EmpRefNo")) & Separator & Separator & Separator
                         End If
                         strSplit = strSplit & Trim(IIf(IsDBNull(oSqlDr("PAN")) = True, "", oSqlDr("PAN"))) & Separator & Separator ' Modified Ver 6.2
-                        Dim strPANRemark As String = Trim(IIf(IsDBNull(oSqlDr("PAN")) = True, "", oSqlDr("PAN"))) & Separator & Separator ' Modified Ver 6.2
+                        Dim strPANRemark As String = Trim(IIf(IsDBNull(oSqlDr("PAN")) = True, "", oSqlDr("PAN"))) ' Modified Ver 6.2
                         If strPANRemark <> "PANAPPLIED" AndAlso strPANRemark <> "PANINVALID" AndAlso strPANRemark <> "PANNOTAVBL" Then ' Modified Ver 6.2
                             strSplit = strSplit & Separator
                         Else
