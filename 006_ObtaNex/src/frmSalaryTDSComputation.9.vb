@@ -9,6 +9,7 @@ Partial Public Class frmSalaryTDSComputation
     Private Sub LoadDeductorInfo()
         On Error GoTo L1
         Dim cmdText As String
+        Dim rdrOpen As System.Data.IDataReader = Nothing
 
         DataGateway.CheckDatabaseConnection()
         CheckTDSComputationDeductorInfoTable()
@@ -16,6 +17,7 @@ Partial Public Class frmSalaryTDSComputation
         If blnIsMySql = False Then
             Dim mdrAO As SqlDataReader
             mdrAO = GetReader(cmdText)
+            rdrOpen = mdrAO
 
             If mdrAO.Read = True Then
                 On Error GoTo L1
@@ -102,6 +104,7 @@ Partial Public Class frmSalaryTDSComputation
         Else
             Dim mdrAO As MySqlDataReader
             mdrAO = GetReaderMysql(cmdText)
+            rdrOpen = mdrAO
 
             If mdrAO.Read = True Then
                 On Error GoTo L1
@@ -202,6 +205,7 @@ L0:
         End If
         Exit Sub
 L1:
+        If rdrOpen IsNot Nothing AndAlso Not rdrOpen.IsClosed Then rdrOpen.Close()
         MsgBox("Error at frmSalaryTDSComputation : LoadDeductorInfo " & vbCrLf & Err.Description, MsgBoxStyle.Information)
         Resume L0
     End Sub
