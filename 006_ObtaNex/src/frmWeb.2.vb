@@ -16,8 +16,8 @@ Partial Public Class frmWeb
         Else
             ' The lookup page is reset only while no activity is in progress.
             If Not blnActivityProgress = True Then
-                WebBrowser1.Navigate("https://onlineservices.tin.egov-nsdl.com/etaxnew/tdsnontds.jsp")
                 WebBrowser1.Stop()
+                WebBrowser1.Navigate("https://onlineservices.tin.egov-nsdl.com/etaxnew/tdsnontds.jsp")
             End If
         End If
     End Sub
