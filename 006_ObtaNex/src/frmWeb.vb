@@ -115,7 +115,7 @@ Partial Public Class frmWeb
             WebBrowser1.Document.Forms("Login").DomElement.userName.value = strLoginID
             WebBrowser1.Document.Forms("Login").DomElement.password.value = strPassword
 
-        ElseIf blnLoginPage = True And lblForm.Text = "15H" And e.Url.ToString.StartsWith("https://portal.incometaxindiaefiling.gov.in/e-Filing/MyServices/SubmitForm15GHLink.html") Then
+        ElseIf blnLoginPage = True And lblForm.Text = "15H" And e.Url.ToString.StartsWith("https://portal.incometaxindiaefiling.gov.in/e-Filing/MyAccount/MyAccountHome.html") Then
             For i = 0 To WebBrowser1.Document.GetElementsByTagName("a").Count - 1
                 strBook = WebBrowser1.Document.GetElementsByTagName("a").Item(i).GetAttribute("href")
                 If strBook.StartsWith("https://portal.incometaxindiaefiling.gov.in/e-Filing/MyServices/SubmitForm15GHLink.html") Then
@@ -455,7 +455,7 @@ Partial Public Class frmWeb
             WebBrowser1.Document.GetElementById("PAN_PRF_IDNTY").SetAttribute("Value", frmForm49A.cboProofIdentity.Text)
             WebBrowser1.Document.GetElementById("PAN_PRF_ADDR").SetAttribute("Value", frmForm49A.cboProofAddress.Text)
             WebBrowser1.Document.GetElementById("PAN_VERIFY_CAPACITY").SetAttribute("Value", "07")
-            WebBrowser1.Document.GetElementById("PAN_R_COUNTRY").SetAttribute("Value", "AR")
+            WebBrowser1.Document.GetElementById("PAN_R_COUNTRY").SetAttribute("Value", "India")
 
 
         ElseIf e.Url.ToString = "https://tin.tin.nsdl.com/oltas/servlet/TanSearch" Then
@@ -465,17 +465,17 @@ Partial Public Class frmWeb
             ' year boxes.
             Dim StrFromDt As String = "01/04/" & Microsoft.VisualBasic.Left(frmAssesseeIndex.cboFY.Text, 4)
             Dim strToDt As String = Format(Now, "dd/MM/yyyy")
-            WebBrowser1.Document.Forms("TAN_FROM_DT_DD").InnerText = Microsoft.VisualBasic.Left(StrFromDt, 2)
+            WebBrowser1.Document.All.GetElementsByName("TAN_FROM_DT_DD")(0).InnerText = Microsoft.VisualBasic.Left(StrFromDt, 2)
 
-            WebBrowser1.Document.Forms("TAN_FROM_DT_MM").InnerText = Mid(StrFromDt, 4, 2)
+            WebBrowser1.Document.All.GetElementsByName("TAN_FROM_DT_MM")(0).InnerText = Mid(StrFromDt, 4, 2)
 
-            WebBrowser1.Document.Forms("TAN_FROM_DT_YY").InnerText = Microsoft.VisualBasic.Right(StrFromDt, 4)
+            WebBrowser1.Document.All.GetElementsByName("TAN_FROM_DT_YY")(0).InnerText = Microsoft.VisualBasic.Right(StrFromDt, 4)
 
-            WebBrowser1.Document.Forms("TAN_TO_DT_DD").InnerText = Microsoft.VisualBasic.Left(strToDt, 2)
+            WebBrowser1.Document.All.GetElementsByName("TAN_TO_DT_DD")(0).InnerText = Microsoft.VisualBasic.Left(strToDt, 2)
 
-            WebBrowser1.Document.Forms("TAN_TO_DT_MM").InnerText = Mid(strToDt, 4, 2)
+            WebBrowser1.Document.All.GetElementsByName("TAN_TO_DT_MM")(0).InnerText = Mid(strToDt, 4, 2)
 
-            WebBrowser1.Document.Forms("TAN_TO_DT_YY").InnerText = Microsoft.VisualBasic.Right(strToDt, 4)
+            WebBrowser1.Document.All.GetElementsByName("TAN_TO_DT_YY")(0).InnerText = Microsoft.VisualBasic.Right(strToDt, 4)
 
             WebBrowser1.Document.Forms("DOWLOADFILE").InvokeMember("disabled")
             WebBrowser1.Document.Forms("DOWLOADFILE").InvokeMember("submit")
@@ -494,6 +494,7 @@ Partial Public Class frmWeb
                 Application.DoEvents()
             End While
             While WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+                Application.DoEvents()
             End While
             WebBrowser1.Document.Forms("tax281").DomElement.TAN.value = frmChallan281.txtTAN.Text
             ' blur runs the page's own handler for the TAN field, as leaving the field by hand
@@ -1110,8 +1111,8 @@ Partial Public Class frmWeb
             If UCase(Mid(frmPANCorrectionForm.txtPAN.Text, 4, 1)) <> "P" Then 'Type of entity
                 WebBrowser1.Document.Forms("newPanCorrect").DomElement.PAN_CMNC_ADDR_CHK.value = "Y"
                 WebBrowser1.Document.Forms("newPanCorrect").DomElement.PAN_CMNC_ADDR_CHK.Checked = True
-                WebBrowser1.Document.Forms("newPanCorrect").DomElement.PAN_CMNC_ADDR_FLG.value = "O"
-                WebBrowser1.Document.Forms("newPanCorrect").DomElement.PAN_CMNC_ADDR_FLG.Checked = True
+                WebBrowser1.Document.Forms("newPanCorrect").DomElement.PAN_CMNC_ADDR_FLG(1).value = "O"
+                WebBrowser1.Document.Forms("newPanCorrect").DomElement.PAN_CMNC_ADDR_FLG(1).Checked = True
                 WebBrowser1.Document.Forms("newPanCorrect").DomElement.PAN_OFF_NM.value = frmPANCorrectionForm.txtOffName.Text 'Office Name
                 WebBrowser1.Document.Forms("newPanCorrect").DomElement.PAN_RO1_ADDR1.value = frmPANCorrectionForm.txtOffFlat.Text 'Office Flat
                 WebBrowser1.Document.Forms("newPanCorrect").DomElement.PAN_RO1_ADDR2.value = frmPANCorrectionForm.txtOffPremises.Text 'Office Premises
