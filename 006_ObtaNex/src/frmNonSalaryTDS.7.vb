@@ -78,10 +78,10 @@ Partial Public Class frmNonSalaryTDS
                             sprEntry_Sheet1.Cells(5, 3).Value = Math.Round((dblBaseTax + dblSurchTaxes) * (4 / 100), 0)
                         End If
                     Else
-                        ' Years before "2018-2019" use 105.6 as the divisor and 3% for the cess.
+                        ' Years before "2018-2019" use 105.06 as the divisor and 3% for the cess.
                         ' Otherwise the steps match the branch above.
-                        sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(((dblTotalTax / 105.6) * 100), 0)
-                        dblBaseTax = Math.Round(((dblTotalTax / 105.6) * 100), 0)
+                        sprEntry_Sheet1.Cells(3, 3).Value = Math.Round(((dblTotalTax / 105.06) * 100), 0)
+                        dblBaseTax = Math.Round(((dblTotalTax / 105.06) * 100), 0)
                         sprEntry_Sheet1.Cells(4, 3).Value = Math.Round(dblBaseTax * (2 / 100), 0)
                         dblSurchTaxes = Math.Round(dblBaseTax * (2 / 100), 0)
                         If dblBaseTax + dblSurchTaxes + (Math.Round((dblBaseTax + dblSurchTaxes) * (3 / 100), 0)) <> dblTotalTax Then
