@@ -235,6 +235,7 @@ L1:
             strWebbrowser = "Chrome"   ' Default browser
         End If
         Dim dr As New DriverForAutomation(strWebbrowser)
+        Try
         dr.Navigate("https://onlineservices.tin.egov-nsdl.com/etaxnew/tdsnontds.jsp")
         dr.PerformScript("sendRequest(281)")
 
@@ -285,7 +286,9 @@ L1:
         ' The nature-of-payment code from column 3 is typed into the field, not set directly.
         dr.PerformsendKeysByName("NaturePayment", EncodeNatureOfPayment(sprChallan_Sheet1.Cells(sprChallan_Sheet1.ActiveRowIndex, 3).Text.ToString))
 
-        dr.DisposeForDriver(strWebbrowser)
+        Finally
+            dr.DisposeForDriver(strWebbrowser)
+        End Try
 
     End Sub
 End Class
