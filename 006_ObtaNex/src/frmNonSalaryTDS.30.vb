@@ -208,7 +208,7 @@ L1:
                     File.Delete(str27APath & strErrorHTMLFileName)
                 End If
 
-                Shell("explorer " & str27APath & strZIPFolderName, AppWinStyle.MaximizedFocus)
+                Shell("explorer """ & str27APath & strZIPFolderName & """", AppWinStyle.MaximizedFocus)
             ElseIf Dir(str27APath & strErrorHTMLFileName, FileAttribute.Normal) <> "" Then
                 LoadErrorFromHtml(str27APath & strErrorHTMLFileName)
                 checkFVUError()
@@ -280,6 +280,7 @@ L1:
 
         If strTxtPath <> "" And sprErrorFile_Sheet1.NonEmptyRowCount > 0 Then
             objRead = System.IO.File.OpenText(strTxtPath)
+            Try
             Do While objRead.EndOfStream = False
                 ' Keeps the form responsive while a long file is read.
                 Application.DoEvents()
@@ -303,9 +304,11 @@ L1:
                             For i As Int16 = 0 To sprErrorFile_Sheet1.NonEmptyRowCount - 1
                                 If strElements(0) = sprErrorFile_Sheet1.Cells(i, 0).Value Then
                                     ' Column 4 of the report holds a 1-based challan number, so 3
-                                    ' becomes row index 2; a blank cell gives -1.
+                                    ' becomes row index 2; a blank cell gives -1, which marks no row.
                                     intRowNo = Val(sprErrorFile_Sheet1.Cells(i, 4).Text) - 1
-                                    sprChallan_Sheet1.Rows(intRowNo).BackColor = Color.LightPink
+                                    If intRowNo >= 0 Then
+                                        sprChallan_Sheet1.Rows(intRowNo).BackColor = Color.LightPink
+                                    End If
                                 End If
                             Next
                         Case "DD"
@@ -333,7 +336,9 @@ L1:
 
                 End If
             Loop
-            objRead.Close()
+            Finally
+                objRead.Close()
+            End Try
         End If
     End Sub
 
