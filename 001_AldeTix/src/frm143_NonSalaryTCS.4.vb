@@ -85,6 +85,7 @@ Partial Public Class frm143_NonSalaryTCS
                                                 sprEntry_Sheet1.Cells(4, 5).BackColor = lblPartialMAtch.BackColor
                                             Else
                                                 sprEntry_Sheet1.Cells(3, 7).Text = "Y"
+                                                If sprEntry_Sheet1.Cells(1, 3).Text.StartsWith("C") Then sprEntry_Sheet1.Cells(1, 3).Text = ""
                                                 sprEntry_Sheet1.Cells(4, 5).BackColor = lblMatch.BackColor
                                             End If
                                         End If
