@@ -76,6 +76,7 @@ Err1:
         If strWebbrowser = "" Then strWebbrowser = "Chrome"
         ' Everything below reads the challan at ActiveRowIndex, so only that one row is paid.
         Dim autoForChrome = New DriverForAutomation(strWebbrowser)
+        Try
         autoForChrome.Navigate("https://onlineservices.tin.egov-nsdl.com/etaxnew/tdsnontds.jsp")
         ' Runs the page's own sendRequest script with 281, the same code passed to loginITD
         ' elsewhere in this form.
@@ -119,7 +120,9 @@ Err1:
         autoForChrome.PerformsendKeysByName("Add_EMAIL", txtEmail.Text)
         autoForChrome.PerformsendKeysByName("Add_MOBILE", frmAssesseeIndex.txtMobile1.Text)
         autoForChrome.PerformsendKeysByName("NaturePayment", EncodeNatureOfPayment(sprChallan_Sheet1.Cells(sprChallan_Sheet1.ActiveRowIndex, 3).Text.ToString))
-        autoForChrome.DisposeForDriver(strWebbrowser)
+        Finally
+            autoForChrome.DisposeForDriver(strWebbrowser)
+        End Try
     End Sub
     Private Sub timFVUZip_Tick(sender As Object, e As EventArgs) Handles timFVUZip.Tick
         ' Errors from GenerateZIPFile are ignored on every tick.
