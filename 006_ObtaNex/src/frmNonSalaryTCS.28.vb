@@ -233,6 +233,7 @@ L1:
             strWebbrowser = "Chrome"
         End If
         Dim objDrivever As New DriverForAutomation(strWebbrowser)
+        Try
         objDrivever.Navigate("https://onlineservices.tin.egov-nsdl.com/etaxnew/tdsnontds.jsp")
         objDrivever.PerformScript("sendRequest(281)")
         Dim strMinorHead As String = ""
@@ -276,7 +277,9 @@ L1:
 
         objDrivever.PerformsendKeysByName("NaturePayment", GalreRen_TDS.EncodeNatureOfPayment(sprChallan_Sheet1.Cells(sprChallan_Sheet1.ActiveRowIndex, 3).Text.ToString()))
 
-        objDrivever.DisposeForDriver(strWebbrowser)
+        Finally
+            objDrivever.DisposeForDriver(strWebbrowser)
+        End Try
     End Sub
 
     Private Sub timFVUZip_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timFVUZip.Tick
