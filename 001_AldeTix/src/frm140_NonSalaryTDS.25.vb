@@ -317,6 +317,7 @@ err_Handler:
     Public Sub EpaymentByChrome()
         If strWebbrowser = "" Then strWebbrowser = "Chrome"
         Dim drv As New DriverForAutomation(strWebbrowser)
+        Try
 
         drv.Navigate("https://onlineservices.tin.egov-nsdl.com/etaxnew/tdsnontds.jsp")
 
@@ -368,7 +369,9 @@ err_Handler:
         ' Column 3 holds the nature-of-payment text. It is encoded before being typed into the
         ' portal.
         drv.PerformsendKeysByName("NaturePayment", EncodeNatureOfPayment(sprChallan_Sheet1.Cells(sprChallan_Sheet1.ActiveRowIndex, 3).Text.ToString))
-        drv.DisposeForDriver(strWebbrowser)
+        Finally
+            drv.DisposeForDriver(strWebbrowser)
+        End Try
     End Sub
 
     Private Sub EPaymentToIncomeTaxPortalToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EPaymentToIncomeTaxPortalToolStripMenuItem.Click
