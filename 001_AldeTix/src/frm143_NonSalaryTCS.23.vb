@@ -234,12 +234,13 @@ L0:
         EpaymentByChrome()
     End Sub
     ''' <summary>
-    ''' There is no error handler here, so a failed portal step is raised to the caller. The driver
-    ''' is then not disposed.
+    ''' There is no error handler here, so a failed portal step is raised to the caller, after the
+    ''' driver is disposed.
     ''' </summary>
     Public Sub EpaymentByChrome()
         If strWebbrowser = "" Then strWebbrowser = "Chrome"
         Dim objDriverForAutomation As New DriverForAutomation(strWebbrowser)
+        Try
         objDriverForAutomation.Navigate("https://onlineservices.tin.egov-nsdl.com/etaxnew/tdsnontds.jsp")
         objDriverForAutomation.PerformScript("sendRequest(281)")
         Dim strTDSTCSFlag As String = ""
@@ -288,7 +289,9 @@ L0:
         objDriverForAutomation.PerformsendKeysByName("Add_EMAIL", txtEmail.Text)
         objDriverForAutomation.PerformsendKeysByName("Add_MOBILE", frmAssesseeIndex.txtMobile1.Text)
         objDriverForAutomation.PerformsendKeysByName("NaturePayment", EncodeNatureOfPayment(sprChallan_Sheet1.Cells(sprChallan_Sheet1.ActiveRowIndex, 3).Text.ToString))
-        objDriverForAutomation.DisposeForDriver(strWebbrowser)
+        Finally
+            objDriverForAutomation.DisposeForDriver(strWebbrowser)
+        End Try
     End Sub
 
 
