@@ -25,6 +25,7 @@ Partial Public Class frmNonSalaryNonResidence
         strTDSFilePath = Path.ChangeExtension(strOutFilePath, "txt")
         If strTDSFilePath <> "" And sprErrorFile_Sheet1.NonEmptyRowCount > 0 Then
             objFileStream = File.OpenText(strTDSFilePath)
+            Try
             Do While objFileStream.EndOfStream = False
                 ' This keeps the form responsive while a large return file is read.
                 Application.DoEvents()
@@ -48,9 +49,11 @@ Partial Public Class frmNonSalaryNonResidence
                             If s(0) = sprErrorFile_Sheet1.Cells(j, 0).Value Then
 
                                 ' Column 4 of the error list holds a 1-based challan number, so
-                                ' "3" marks challan row 2.
+                                ' "3" marks challan row 2. A blank number marks no row.
                                 k = Val(sprErrorFile_Sheet1.Cells(j, 4).Text) - 1
-                                sprChallan_Sheet1.Rows(k).BackColor = Color.LightPink
+                                If k >= 0 Then
+                                    sprChallan_Sheet1.Rows(k).BackColor = Color.LightPink
+                                End If
                             End If
                         Next
 
@@ -85,7 +88,9 @@ Partial Public Class frmNonSalaryNonResidence
                     End If
                 End If
             Loop
-            objFileStream.Close()
+            Finally
+                objFileStream.Close()
+            End Try
         End If
 
     End Sub
