@@ -291,9 +291,11 @@ L1:
                             For I As Int16 = 0 To sprErrorFile_Sheet1.NonEmptyRowCount - 1
                                 If ar_fields(0) = sprErrorFile_Sheet1.Cells(I, 0).Value Then
                                     ' Column 4 of the error row is a 1-based challan number. "3"
-                                    ' marks challan grid row 2.
+                                    ' marks challan grid row 2. A blank number marks no row.
                                     Dim K As Int16 = Val(sprErrorFile_Sheet1.Cells(I, 4).Text) - 1
-                                    sprChallan_Sheet1.Rows(K).BackColor = Color.LightPink
+                                    If K >= 0 Then
+                                        sprChallan_Sheet1.Rows(K).BackColor = Color.LightPink
+                                    End If
                                 End If
                             Next
                             Exit Select
