@@ -156,9 +156,9 @@ ErrHand:
     Private Sub checkFVUError()
         Dim objfiletxt As StreamReader
         Dim strErrortxt As String
-        ' The text file is expected beside the .fvu output with the same name. Replace changes
-        ' every "fvu" in the path, not only the extension, and is case-sensitive.
-        strErrortxt = Replace(strOutFilePath, "fvu", "txt")
+        ' The text file is expected beside the .fvu output with the same name; only the
+        ' extension is changed.
+        strErrortxt = IO.Path.ChangeExtension(strOutFilePath, "txt")
 
         If strErrortxt <> "" And sprErrorFile_Sheet1.NonEmptyRowCount > 0 Then
             Dim filepath As String
@@ -188,10 +188,12 @@ ErrHand:
                             For intRowCnt As Int16 = 0 To sprErrorFile_Sheet1.NonEmptyRowCount - 1
                                 If strarry(0) = sprErrorFile_Sheet1.Cells(intRowCnt, 0).Value Then
                                     ' Column 4 of the error grid holds a 1-based challan row, so 1
-                                    ' maps to grid row 0. A blank or zero value gives -1.
+                                    ' maps to grid row 0. A blank or zero value gives -1, which marks no row.
                                     Dim intsprRowIndex As Int16 = Val(sprErrorFile_Sheet1.Cells(intRowCnt, 4).Text) - 1
 
-                                    sprChallan_Sheet1.Rows(intsprRowIndex).BackColor = Color.LightPink
+                                    If intsprRowIndex >= 0 Then
+                                        sprChallan_Sheet1.Rows(intsprRowIndex).BackColor = Color.LightPink
+                                    End If
                                 End If
                             Next
 
