@@ -40,9 +40,11 @@ Partial Public Class frm144_NonSalaryNonResidence
                             For i As Int16 = 0 To sprErrorFile_Sheet1.NonEmptyRowCount - 1
                                 If strErrFVU(0) = sprErrorFile_Sheet1.Cells(i, 0).Value Then
                                     ' Column 4 holds a 1-based challan row number, so a value of 3
-                                    ' colours row index 2.
+                                    ' colours row index 2. A blank number colours no row.
                                     Dim rNo As Int16 = Val(sprErrorFile_Sheet1.Cells(i, 4).Text) - 1
-                                    sprChallan_Sheet1.Rows(rNo).BackColor = Color.LightPink
+                                    If rNo >= 0 Then
+                                        sprChallan_Sheet1.Rows(rNo).BackColor = Color.LightPink
+                                    End If
                                 End If
                             Next
                         Case "DD"
