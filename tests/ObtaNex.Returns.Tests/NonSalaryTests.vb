@@ -98,4 +98,28 @@ Public Class NonSalaryTests
         Assert.Equal({"Do you want to Update PAN and Status as per the Name from Deductee Master for all record for selected criterion.",
                       "PAN and Status Updated Successfully from Deductee Master."}, Ui.Messages)
     End Sub
+
+    ' A deductee row with TDS 1000 and Health and Education Cess 40 is saved with Total TDS
+    ' 1040 and Amount After TDS 48960.
+    <Fact>
+    Public Sub Form26Q_TotalTDSIncludesCess()
+        Dim no = NewAssessee()
+        Ui.Messages.Clear()
+        Ui.Run(Sub() Click(List(), "lbl26Q1_Click"))
+        Dim f = OpenForm("frmNonSalaryTDS")
+        Dim fy = Ui.Run(Function() Field(Of Control)(f, "lblFY").Text)
+        Ui.Run(Sub()
+                   Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprEntry_Sheet1")
+                   sheet.Cells(2, 1).Value = "SUPPLIER CESS"
+                   sheet.Cells(4, 5).Value = "AAAPC1234C"
+                   sheet.Cells(0, 1).Value = "15/05/" & fy.Substring(0, 4)
+                   sheet.Cells(1, 1).Value = "15/05/" & fy.Substring(0, 4)
+                   sheet.Cells(3, 1).Value = "Payment of contractors and sub contractors u/s -194C"
+                   sheet.Cells(4, 1).Value = 50000
+                   sheet.Cells(3, 3).Value = 1000
+                   sheet.Cells(5, 3).Value = 40
+                   Click(f, "btnF5_Click")
+               End Sub)
+        Assert.Equal("1040|48960", CStr(Sql("Select Concat(Round(TotalTDS),'|',Round(AmtAfterTDS)) From `TDS_NonSalaryTDSTransaction_" & fy & "` Where AssesseeNo=" & no & " And DeducteeName='SUPPLIER CESS'")))
+    End Sub
 End Class
