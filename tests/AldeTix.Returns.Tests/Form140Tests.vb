@@ -36,4 +36,34 @@ Public Class Form140Tests
         Assert.Equal({"Your License Version Expired. Contact Northwind Softworks Co."}, Ui.Messages)
         Deductor.CloseChildren()
     End Sub
+
+    ' A deductee without PAN picked first sets reason C (higher rate); a deductee whose PAN is not
+    ' yet verified but passes the check (Validate PAN ticked) picked next no longer keeps it.
+    <Fact>
+    Public Sub DeducteeWithPANVerifiedAfterOneWithout_DropsReasonC()
+        Dim no = Deductor.Selected()
+        Sql("Delete From TDS_DeducteeDetails Where AssesseeNo=" & no & " And FormNo='26Q' And DeducteeName In ('NOPAN SUPPLIER','CHECKED SUPPLIER')")
+        Sql("Insert Into TDS_DeducteeDetails (AssesseeNo, FormNo, DeducteeName, PAN, Status, ResStatus, Branch, PANVerified) Values (" & no & ", '26Q', 'NOPAN SUPPLIER', 'PANNOTAVBL', 'Individual', 'Resident', 'HEAD OFFICE', '0')")
+        Sql("Insert Into TDS_DeducteeDetails (AssesseeNo, FormNo, DeducteeName, PAN, Status, ResStatus, Branch, PANVerified) Values (" & no & ", '26Q', 'CHECKED SUPPLIER', 'AAAPC4321C', 'Individual', 'Resident', 'HEAD OFFICE', '0')")
+        Ui.Messages.Clear()
+        Dim reasons = Ui.Run(Function()
+                                 Click(Ctl(Of Label)(DefaultForm("frmAssesseeIndex"), "lbl26Q1"))
+                                 Dim f = DefaultForm("MDIParent1").ActiveMdiChild
+                                 Ctl(Of CheckBox)(f, "chkValidatePAN").Checked = True
+                                 Dim spread = Field(Of FarPoint.Win.Spread.FpSpread)(f, "sprEntry")
+                                 Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprEntry_Sheet1")
+                                 Dim pick = Function(name As String)
+                                                spread.Focus()
+                                                sheet.SetActiveCell(2, 1)
+                                                spread.GetType().GetMethod("StartEditing", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(spread, New Object() {Nothing})
+                                                Dim combo = spread.Controls.OfType(Of ComboBox)().Single()
+                                                combo.SelectedIndex = combo.Items.IndexOf(name)
+                                                spread.GetType().GetMethod("StopEditing", BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {GetType(Boolean)}, Nothing)?.Invoke(spread, New Object() {True})
+                                                Return Strings.Left(sheet.Cells(1, 3).Text, 1) & "|" & sheet.Cells(3, 7).Text
+                                            End Function
+                                 Return {pick("NOPAN SUPPLIER"), pick("CHECKED SUPPLIER")}
+                             End Function)
+        Assert.Equal({"C|N", "|Y"}, reasons)
+        Deductor.CloseChildren()
+    End Sub
 End Class
