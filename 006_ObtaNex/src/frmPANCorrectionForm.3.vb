@@ -828,7 +828,7 @@ Partial Public Class frmPANCorrectionForm
             dblLeft += 11.4
         Next
         dblLeft = 47
-        ' Characters from the 26th onward go to the row at y 148.
+        ' Characters 26 to 50 go to the row at y 148, and any after them to the row at y 135.
         If Me.txtAadharName.Text.Length > 25 Then
             objPDFContent.SetFontAndSize(objFont, 9)
             objPDFContent.SetCharacterSpacing(5.4)
@@ -850,7 +850,7 @@ Partial Public Class frmPANCorrectionForm
             strText = Me.txtAadharName.Text.Substring(50)
 
             For intCounter = 0 To strText.Length - 1 Step 1
-                objPDFContent.ShowTextAligned(Element.ALIGN_JUSTIFIED, strText.Substring(intCounter, 1), dblLeft, 148, 0)
+                objPDFContent.ShowTextAligned(Element.ALIGN_JUSTIFIED, strText.Substring(intCounter, 1), dblLeft, 135, 0)
                 dblLeft += 11.4
             Next
         End If
