@@ -459,7 +459,7 @@ Partial Public Class frmWeb
 
 
         ElseIf e.Url.ToString = "https://tin.tin.nsdl.com/oltas/servlet/TanSearch" Then
-            WebBrowser1.Document.Forms.GetElementsByName("TAN_NO")(0).InnerText = frmAssesseeIndex.txtTAN.Text
+            WebBrowser1.Document.All.GetElementsByName("TAN_NO")(0).InnerText = frmAssesseeIndex.txtTAN.Text
             ' The search runs from 1 April of the year in the first four characters of cboFY up to
             ' today. "2023-24" gives "01/04/2023", and both dates are split into day, month and
             ' year boxes.
@@ -501,6 +501,7 @@ Partial Public Class frmWeb
             ' would.
             WebBrowser1.Document.Forms("tax281").DomElement.TAN.blur()
             While WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+                Application.DoEvents()
             End While
 
             If frmChallan281.radCompany.Checked = True Then
@@ -638,6 +639,7 @@ Partial Public Class frmWeb
                 Application.DoEvents()
             End While
             While WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+                Application.DoEvents()
             End While
             WebBrowser1.Document.Forms("tax280").DomElement.PAN.focus()
             WebBrowser1.Document.Forms("tax280").DomElement.PAN.value = frmChallan280.txtPAN.Text
@@ -653,6 +655,7 @@ Partial Public Class frmWeb
                 Application.DoEvents()
             End While
             While WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+                Application.DoEvents()
             End While
         ElseIf lblChallan.Text = "282" And Microsoft.VisualBasic.Left(e.Url.ToString, 55) = "https://onlineservices.tin.egov-nsdl.com/etaxnew/PopSer" Then
             If frmChallan282.radAdvTax.Checked = True Then
@@ -666,6 +669,7 @@ Partial Public Class frmWeb
                 Application.DoEvents()
             End While
             While WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+                Application.DoEvents()
             End While
             ' Index 0 of the 282 major head list is written only for securities transaction tax.
             ' The other heads use indexes 1 to 6. With no radio checked, no major head is set.
@@ -726,6 +730,7 @@ Partial Public Class frmWeb
                 Application.DoEvents()
             End While
             While WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+                Application.DoEvents()
             End While
             WebBrowser1.Document.Forms("tax282").DomElement.PAN.focus()
             WebBrowser1.Document.Forms("tax282").DomElement.PAN.value = frmChallan282.txtPAN.Text
@@ -739,6 +744,7 @@ Partial Public Class frmWeb
                 Application.DoEvents()
             End While
             While WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+                Application.DoEvents()
             End While
         ElseIf lblChallan.Text = "284" And e.Url.ToString.StartsWith("https://onlineservices.tin.egov-nsdl.com/etaxnew/PopServlet") = True Then
             ' 109 goes to MinorHead(0) and 108 to MinorHead(1), the reverse of their numeric
@@ -788,6 +794,7 @@ Partial Public Class frmWeb
                 Application.DoEvents()
             End While
             While WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+                Application.DoEvents()
             End While
             WebBrowser1.Document.Forms("tax284").DomElement.PAN.focus()
             WebBrowser1.Document.Forms("tax284").DomElement.PAN.value = frmChallan284.txtPAN.Text
@@ -801,6 +808,7 @@ Partial Public Class frmWeb
                 Application.DoEvents()
             End While
             While WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+                Application.DoEvents()
             End While
         ElseIf lblChallan.Text = "285" And Microsoft.VisualBasic.Left(e.Url.ToString, 55) = "https://onlineservices.tin.egov-nsdl.com/etaxnew/PopSer" Then
             On Error Resume Next
@@ -835,6 +843,7 @@ Partial Public Class frmWeb
                 Application.DoEvents()
             End While
             While WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+                Application.DoEvents()
             End While
             WebBrowser1.Document.Forms("tax285").DomElement.PAN.focus()
             WebBrowser1.Document.Forms("tax285").DomElement.PAN.value = frmChallan285.txtPAN.Text
@@ -864,6 +873,7 @@ Partial Public Class frmWeb
                 Application.DoEvents()
             End While
             While WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+                Application.DoEvents()
             End While
             ' Splits the total across the page's crore, lakh, thousand, hundred, ten and one
             ' boxes, largest first. For 12345678: 1 crore leaves 2345678, 23 lakh leaves 45678, 45
@@ -944,6 +954,7 @@ Partial Public Class frmWeb
                 Application.DoEvents()
             End While
             While WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+                Application.DoEvents()
             End While
             WebBrowser1.Document.Forms("tax286").DomElement.PAN.focus()
             WebBrowser1.Document.Forms("tax286").DomElement.PAN.value = frmChallan286.txtPAN.Text
@@ -959,6 +970,7 @@ Partial Public Class frmWeb
                 Application.DoEvents()
             End While
             While WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+                Application.DoEvents()
             End While
 
         ElseIf lblChallan.Text = "287" And Microsoft.VisualBasic.Left(e.Url.ToString, 55) = "https://onlineservices.tin.egov-nsdl.com/etaxnew/PopSer" Then
@@ -1001,6 +1013,7 @@ Partial Public Class frmWeb
                 Application.DoEvents()
             End While
             While WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+                Application.DoEvents()
             End While
             ' After the wait, PAN is written again only on the path without a pending application.
             If frmChallan287.chkAppliedForPAN.Checked = False Then
@@ -1017,6 +1030,7 @@ Partial Public Class frmWeb
                 Application.DoEvents()
             End While
             While WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+                Application.DoEvents()
             End While
 
         ElseIf e.Url.ToString = "https://tin.tin.nsdl.com/pan2/servlet/NewPanCorrect" Then
