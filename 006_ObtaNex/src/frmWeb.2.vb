@@ -11,8 +11,8 @@ Partial Public Class frmWeb
         ' never blocked.
         On Error Resume Next
         If WebBrowser1.Url.ToString().StartsWith("https://portal.incometaxindiaefiling.gov.in/") Then
-            WebBrowser1.Navigate("https://portal.incometaxindiaefiling.gov.in/e-Filing/Logout.html")
             WebBrowser1.Stop()
+            WebBrowser1.Navigate("https://portal.incometaxindiaefiling.gov.in/e-Filing/Logout.html")
         Else
             ' The lookup page is reset only while no activity is in progress.
             If Not blnActivityProgress = True Then
