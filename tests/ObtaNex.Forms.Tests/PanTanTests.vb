@@ -51,6 +51,26 @@ Public Class PanTanTests
         CloseForm("frmPANCorrectionForm")
     End Sub
 
+    ' A PAN correction printed in its report layout shows the mother's first and middle names
+    ' after her last name (boxes 26 and 51 of her row).
+    <Fact>
+    Public Sub PANCorrection_MothersFirstAndMiddleName_ArePrinted()
+        TheAssessee()
+        Dim f = OpenByMenu("PANCorrectionToolStripMenuItem_Click", "frmPANCorrectionForm")
+        Ui.Run(Sub()
+                   Press(f, "btnNew")
+                   SetText(f, "txtCardName", "MOTHER PRINTED")
+                   SetText(f, "txtMotherLastName", "DEVI")
+                   SetText(f, "txtMotherFirstName", "SITA")
+                   SetText(f, "txtMotherMiddleName", "RANI")
+                   Field(Of CheckBox)(f, "chkViewOldForm").Checked = True
+                   Press(f, "btnPrint")
+               End Sub)
+        Assert.Equal("S R", ReportText("txtR26") & " " & ReportText("txtR51"))
+        CloseForm("frmPrint")
+        CloseForm("frmPANCorrectionForm")
+    End Sub
+
     ' On a new database (the form makes its table when it opens) 49A's first save is kept, and
     ' loaded when the form is opened again.
     <Fact>
