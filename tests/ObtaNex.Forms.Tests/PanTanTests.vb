@@ -328,4 +328,23 @@ Public Class PanPdfTests
         Assert.True(IO.File.Exists(file), "no PDF; messages: " & String.Join(" | ", Ui.Messages))
         CloseForm(form)
     End Sub
+
+    ' A name for the ID card longer than 50 characters takes a third row on the correction's PDF
+    ' form (y 135), rather than being drawn over characters 26 to 50 (y 148).
+    <Fact>
+    Public Sub PANCorrection_LongIdCardName_TakesAThirdRow()
+        TheAssessee()
+        Dim f = OpenByMenu("PANCorrectionToolStripMenuItem_Click", "frmPANCorrectionForm")
+        Dim file = Path.Combine(Application.StartupPath, "Temp", SystemInformation.ComputerName & "-1", "PAN CRF.pdf")
+        IO.File.Delete(file)
+        Ui.Run(Sub()
+                   Press(f, "btnNew")
+                   SetText(f, "txtCardName", "PDF APPLICANT")
+                   SetText(f, "txtAadharName", New String("A"c, 50) & "Z")
+                   Press(f, "btnPreview")
+               End Sub)
+        Dim page = Text.Encoding.ASCII.GetString(New iTextSharp.text.pdf.PdfReader(file).GetPageContent(1))
+        Assert.Matches(" 135 Tm\s*\(Z\)", page)
+        CloseForm("frmPANCorrectionForm")
+    End Sub
 End Class
