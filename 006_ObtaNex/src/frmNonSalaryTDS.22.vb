@@ -27,10 +27,10 @@ Partial Public Class frmNonSalaryTDS
 
                 blnChallanError = False
                 For lngYesX = 0 To sprChallan_Sheet1.NonEmptyRowCount - 1
-                    If sprChallan_Sheet1.Cells(lngYesX, 9).Text.Trim = "" Then
+                    If sprChallan_Sheet1.Cells(lngYesX, 11).Text.Trim = "" Then
                         blnChallanError = True
                         Exit For
-                    ElseIf (sprChallan_Sheet1.Cells(lngYesX, 9).Text.Substring(0, 1) = "C") Then
+                    ElseIf (sprChallan_Sheet1.Cells(lngYesX, 11).Text.Substring(0, 1) = "C") Then
                         blnChallanError = True
                         Exit For
                     End If
@@ -230,7 +230,7 @@ Partial Public Class frmNonSalaryTDS
                 intChallanID = Val(sprChallan_Sheet1.Cells(lngIndex, 1).Value)
 
                 'Get the number of transaction rows against this one row in challan
-                strSQL = "Select Count(*) as TDSRowCount From " & strChallanCommandText & "  Where AssesseeNo = " & lblAssesseeNo.Text & " And TagedChallanID = " & intChallanID & "" & ""
+                strSQL = "Select Count(*) as TDSRowCount From " & strChallanCommandText & "  Where AssesseeNo = " & lblAssesseeNo.Text & " And TagedChallanID = " & intChallanID & " And ReturnType='" & cboReturnType.Text & "'"
 
                 If GalreRen_TDS.blnIsMySql = False Then
                     oDataSetReader = Connect.GetReader(strSQL)
