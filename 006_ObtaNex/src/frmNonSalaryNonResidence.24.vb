@@ -25,18 +25,18 @@ Partial Public Class frmNonSalaryNonResidence
             If OpenSaveDialog(txtDeductorName.Text, "27" & Me.cboQuarter.Text, frmAssesseeIndex.txtTAN.Text) = False Then
                 Exit Sub
             Else
-                ' Government deductors need the challan file only if some row has column 9 blank
+                ' Government deductors need the challan file only if some row has column 11 blank
                 ' or starting with "C". All other deductors always need it. The blank test comes
                 ' first, so Substring(0, 1) only ever sees text with at least one character.
                 If cboDeductorType.Text = "Central Government" Or cboDeductorType.Text = "State Government" Then
                     Dim BlankAvailable As Boolean = False
                     Dim i As Integer
                     For i = 0 To sprChallan_Sheet1.NonEmptyRowCount - 1
-                        If sprChallan_Sheet1.Cells(i, 9).Text.Trim = "" Then
+                        If sprChallan_Sheet1.Cells(i, 11).Text.Trim = "" Then
                             BlankAvailable = True
                             Exit For
                         Else
-                            If sprChallan_Sheet1.Cells(i, 9).Text.Substring(0, 1) = "C" Then
+                            If sprChallan_Sheet1.Cells(i, 11).Text.Substring(0, 1) = "C" Then
                                 BlankAvailable = True
                                 Exit For
                             End If
@@ -278,7 +278,7 @@ Partial Public Class frmNonSalaryNonResidence
                 For lnChallanCounter = 0 To sprChallan_Sheet1.NonEmptyRowCount - 1
                     ' Column 1 holds the challan ID that deductee rows carry in TagedChallanID.
                     lnReturnID = Val(sprChallan_Sheet1.Cells(lnChallanCounter, 1).Value)
-                    strSQL = "Select Count(*) as TDSRowCount From " & strTableName & "  Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And TagedChallanID = " & lnReturnID & ""
+                    strSQL = "Select Count(*) as TDSRowCount From " & strTableName & "  Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And TagedChallanID = " & lnReturnID & " And ReturnType='" & cboReturnType.Text & "'"
 
                     ' Both branches run the same query; only the reader type differs, so a change
                     ' to one must go into the other.
