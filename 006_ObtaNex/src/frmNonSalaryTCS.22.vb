@@ -29,20 +29,20 @@ Partial Public Class frmNonSalaryTCS
                 Exit Sub
             End If
             ' For Central or State Government deductors, the challan file is looked for only
-            ' when some row has column 9 blank or starting with "C". For every other deductor
+            ' when some row has column 11 blank or starting with "C". For every other deductor
             ' type it is always looked for.
             If cboDeductorType.Text = "Central Government" Or cboDeductorType.Text = "State Government" Then
                 'Create Challan File
                 Dim blnChallanFound As Boolean
                 blnChallanFound = False
                 For I As Integer = 0 To sprChallan_Sheet1.NonEmptyRowCount - 1
-                    If sprChallan_Sheet1.Cells(I, 9).Text.Trim = "" Then
+                    If sprChallan_Sheet1.Cells(I, 11).Text.Trim = "" Then
                         blnChallanFound = True
                         Exit For
                     Else
                         ' Blank text is handled first, so Substring(0, 1) only ever sees
                         ' non-empty text.
-                        If sprChallan_Sheet1.Cells(I, 9).Text.Substring(0, 1) = "C" Then
+                        If sprChallan_Sheet1.Cells(I, 11).Text.Substring(0, 1) = "C" Then
                             blnChallanFound = True
                             Exit For
                         End If
@@ -281,11 +281,7 @@ Partial Public Class frmNonSalaryTCS
                 lnCHallanId = CLng(Val(sprChallan_Sheet1.Cells(I, 1).Value))
 
                 If blnIsMySql = False Then
-                    ' This count has no ReturnType condition, while the sum query and the
-                    ' detail query below both filter on ReturnType. The number written to the
-                    ' CD line matches the DD lines that follow only when every row tagged to
-                    ' this challan has the current return type.
-                    SqlStr = "Select Count(*) as TDSRowCount From " & tblName & "  Where AssesseeNo = " & lblAssesseeNo.Text & " And TagedChallanID = " & lnCHallanId & ""
+                    SqlStr = "Select Count(*) as TDSRowCount From " & tblName & "  Where AssesseeNo = " & lblAssesseeNo.Text & " And TagedChallanID = " & lnCHallanId & " And ReturnType='" & cboReturnType.Text & "'"
                     Dim cmdReader As SqlDataReader
                     cmdReader = Connect.GetReader(SqlStr)
                     If cmdReader.Read Then
@@ -297,7 +293,7 @@ Partial Public Class frmNonSalaryTCS
                     End If
                     cmdReader.Close()
                 Else
-                    SqlStr = "Select Count(*) as TDSRowCount From " & tblName & "  Where AssesseeNo = " & lblAssesseeNo.Text & " And TagedChallanID = " & lnCHallanId & ""
+                    SqlStr = "Select Count(*) as TDSRowCount From " & tblName & "  Where AssesseeNo = " & lblAssesseeNo.Text & " And TagedChallanID = " & lnCHallanId & " And ReturnType='" & cboReturnType.Text & "'"
                     Dim cmdReader As MySqlDataReader
                     cmdReader = Connect.GetReaderMysql(SqlStr)
                     If cmdReader.Read Then
