@@ -34,17 +34,17 @@ Partial Public Class frm143_NonSalaryTCS
                 Exit Sub
             End If
             ' For central or state government deductors the challan file is needed only when some
-            ' challan row has an empty column 9 or one starting with C. The loop stops at the
+            ' challan row has an empty column 11 or one starting with C. The loop stops at the
             ' first such row. All other deductor types always look for the file.
             If cboDeductorType.Text = "Central Government" Or cboDeductorType.Text = "State Government" Then
                 Dim blnFlag As Boolean = False
                 Dim I As Integer
                 For I = 0 To sprChallan_Sheet1.NonEmptyRowCount - 1
-                    If (sprChallan_Sheet1.Cells(I, 9).Text.Trim = "") Then
+                    If (sprChallan_Sheet1.Cells(I, 11).Text.Trim = "") Then
                         blnFlag = True
                         Exit For
                     Else
-                        If sprChallan_Sheet1.Cells(I, 9).Text.Substring(0, 1) = "C" Then
+                        If sprChallan_Sheet1.Cells(I, 11).Text.Substring(0, 1) = "C" Then
                             blnFlag = True
                             Exit For
                         End If
@@ -265,7 +265,7 @@ Partial Public Class frm143_NonSalaryTCS
                 ' cell 0, which matches only rows tagged 0.
                 lngChallanID1 = Val(sprChallan_Sheet1.Cells(longIndex, 1).Value)
 
-                sSQL = "Select Count(*) as TDSRowCount From " & strTable & "  Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And TagedChallanID = " & lngChallanID1 & ""
+                sSQL = "Select Count(*) as TDSRowCount From " & strTable & "  Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And TagedChallanID = " & lngChallanID1 & " And ReturnType='" & cboReturnType.Text & "'"
                 If blnIsMySql = False Then
                     rsSum = Connect.GetReader(sSQL)
                     If rsSum.Read Then
