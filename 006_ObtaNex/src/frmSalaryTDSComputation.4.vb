@@ -154,7 +154,7 @@ ERR1:
         ' "SRT24Q1C.txt" gives "D:\Returns\".
         strOutDirPath = Mid(STR1, 1, Len(STR1) - Len(System.IO.Path.GetFileName(STR1)))
         str27APath = strOutDirPath
-        strCopyChallanPath = Replace(strOutFilePath, Strings.Left(strChar, 3) & strFormNo & ".txt", "")
+        strCopyChallanPath = strOutDirPath
 
         ' Output mode creates or empties the file. File number 2 stays open for the writer, so no
         ' other use of number 2 may be open at this point.
@@ -279,7 +279,7 @@ ERR1:
                 Exit Sub
             End If
 
-            If Len(Trim(txtPRMobileNo.Text)) <> 10 Then
+            If Trim(txtPRMobileNo.Text) <> "" And Len(Trim(txtPRMobileNo.Text)) <> 10 Then
                 MsgBox("Please enter valid 10 digit Mobile Number of the Person Responsible.", MsgBoxStyle.Information)
                 ShowDeductorInfo()
                 txtPRMobileNo.Focus()
@@ -469,7 +469,10 @@ ERR1:
                     Dim dlgOpen As New OpenFileDialog
                     dlgOpen.Filter = "TDS Consolidated Files (*.tds)| *.tds"
                     dlgOpen.FilterIndex = 1
-                    dlgOpen.ShowDialog()
+                    If dlgOpen.ShowDialog() = DialogResult.Cancel Then
+                        FileClose(2)
+                        Exit Sub
+                    End If
                     strConsolidatedFolderPath = strSharedFolderPath & "\TDS Consolidate File"
                     If Not Directory.Exists(strConsolidatedFolderPath) Then
                         Directory.CreateDirectory(strConsolidatedFolderPath)
@@ -480,9 +483,8 @@ ERR1:
                     End If
                     strConsolidatedAssesseeFilePath = strConsolidatedFolderPath & "\" & frmAssesseeIndex.txtTAN.Text & "_" & lblFY.Text.Substring(0, 4) & Strings.Right(lblFY.Text, 2) & "_24Q_" & cboQuarter.Text & ".tds"
 
-                    ' Copy without overwrite raises an error if the target already exists, and a
-                    ' cancelled dialog leaves an empty source. Either case jumps to ERR1 and no
-                    ' return is generated.
+                    ' Copy without overwrite raises an error if the target already exists, which
+                    ' jumps to ERR1 and no return is generated.
                     File.Copy(dlgOpen.FileName, strConsolidatedAssesseeFilePath)
                     strConsolidateFilePath24Q = strConsolidatedAssesseeFilePath
 
@@ -492,7 +494,10 @@ ERR1:
                 Dim dlgOpen As New OpenFileDialog
                 dlgOpen.Filter = "TDS Consolidated Files (*.tds)| *.tds"
                 dlgOpen.FilterIndex = 1
-                dlgOpen.ShowDialog()
+                If dlgOpen.ShowDialog() = DialogResult.Cancel Then
+                    FileClose(2)
+                    Exit Sub
+                End If
                 strConsolidatedFolderPath = strSharedFolderPath & "\TDS Consolidate File"
                 If Not Directory.Exists(strConsolidatedFolderPath) Then
                     Directory.CreateDirectory(strConsolidatedFolderPath)
