@@ -86,7 +86,7 @@ Partial Public Class frmSalaryTDSComputation
                 Exit Sub
             End If
 
-            If Len(Trim(txtPRMobileNo.Text)) <> 10 Then
+            If Trim(txtPRMobileNo.Text) <> "" And Len(Trim(txtPRMobileNo.Text)) <> 10 Then
                 MsgBox("Please enter valid 10 digit Mobile Number of the Person Responsible.", MsgBoxStyle.Information)
                 ShowDeductorInfo()
                 txtPRMobileNo.Focus()
@@ -277,7 +277,10 @@ Partial Public Class frmSalaryTDSComputation
                     Dim ODialog1 As New OpenFileDialog()
                     ODialog1.Filter = "TDS Consolidated Files (*.tds)| *.tds"
                     ODialog1.FilterIndex = 1
-                    ODialog1.ShowDialog()
+                    If ODialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then
+                        FileClose(2)
+                        Exit Sub
+                    End If
 
                     strQAIPFolder = strSharedFolderPath & "\TDS Consolidate File"
                     If Not System.IO.Directory.Exists(strQAIPFolder) Then
@@ -298,7 +301,10 @@ Partial Public Class frmSalaryTDSComputation
                 ODialog1.Filter = "TDS Consolidated Files (*.tds)| *.tds"
 
                 ODialog1.FilterIndex = 1
-                ODialog1.ShowDialog()
+                If ODialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then
+                    FileClose(2)
+                    Exit Sub
+                End If
                 strQAIPFolder = strSharedFolderPath & "\TDS Consolidate File"
                 If Not System.IO.Directory.Exists(strQAIPFolder) Then
                     System.IO.Directory.CreateDirectory(strQAIPFolder)
