@@ -34,15 +34,15 @@ Partial Public Class frmSalaryTDSComputation
 
         strCINFileName = OpenFileDialog1.FileName
         strCINFilePath = strCINFileName
+        If strCINFilePath = "" Then Exit Sub
 
-        ' From here on, errors are ignored with no message. A failed challan copy still goes on
-        ' to the certificate step.
-        On Error Resume Next
         Dim fso As Object
         fso = CreateObject("Scripting.FileSystemObject")
         ' Collapses doubled backslashes in the target, e.g. "C:\\Challan\\" becomes "C:\Challan\".
         fso.CopyFile(strCINFilePath, Replace(strCopyChallanPath, "\\", "\"))
 
+        ' From here on, errors are ignored with no message.
+        On Error Resume Next
         Dim strChallanFolder As String
         ' The folder of the chosen path, whatever the length of the file name, with a trailing
         ' backslash, e.g. "D:\Out\", which the certificate copy needs.
