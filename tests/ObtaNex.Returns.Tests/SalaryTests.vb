@@ -56,4 +56,19 @@ Public Class SalaryTests
         Assert.Equal("550000", CStr(Sql("Select TotalTaxableIncome From `TDS_AnnualSalaryTDSTransaction_" & fy.Replace("-", "_") & "` Where AssesseeNo=" & no)))
         Assert.True(reloaded)
     End Sub
+
+    ' The deductor panel's OK stores what was typed in the year's deductor row of the quarter.
+    <Fact>
+    Public Sub Form24Q_DeductorDetailsSavedWithOk()
+        Dim no = NewAssessee()
+        Ui.Messages.Clear()
+        Ui.Run(Sub() Click(List(), "lbl24Q4_Click"))
+        Dim q4 = OpenForm("frmSalaryTDSComputation")
+        Ui.Run(Sub()
+                   Field(Of Control)(q4, "txtPRName").Text = "R SIGNER"
+                   Click(q4, "btnOkDeductor_Click")
+               End Sub)
+        Assert.Empty(Ui.Messages)
+        Assert.Equal("R SIGNER", CStr(Sql("Select PRName From TDS_Computation_DeductorInfo Where AssesseeNo=" & no & " And Form='24Q' And Quarter='Q4'")))
+    End Sub
 End Class
