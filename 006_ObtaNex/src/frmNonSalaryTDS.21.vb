@@ -148,7 +148,7 @@ L1:
                 Call ShowDeductorInfo()
                 txtPRPhone.Focus()
                 Exit Sub
-            ElseIf Len(Trim(txtPRMobileNo.Text)) <> 10 Then
+            ElseIf Trim(txtPRMobileNo.Text) <> "" And Len(Trim(txtPRMobileNo.Text)) <> 10 Then
                 MsgBox("Please enter valid 10 digit Mobile Number of the Person Responsible.", MsgBoxStyle.Information)
                 Call ShowDeductorInfo()
                 txtPRMobileNo.Focus()
