@@ -179,8 +179,9 @@ L1:
                 Exit Sub
             End If
 
-            ' Only the trimmed length is checked, not whether the characters are digits.
-            If Len(Trim(txtPRMobileNo.Text)) <> 10 Then
+            ' A given mobile is checked only for its trimmed length, not whether the characters are
+            ' digits.
+            If Trim(txtPRMobileNo.Text) <> "" And Len(Trim(txtPRMobileNo.Text)) <> 10 Then
                 MsgBox("Please enter valid 10 digit Mobile Number of the Person Responsible.", MsgBoxStyle.Information)
                 ShowDeductorInfo()
                 txtPRMobileNo.Focus()
