@@ -161,9 +161,9 @@ Partial Public Class frmNonSalaryNonResidence
                 Exit Sub
             End If
 
-            ' Applies to every Original return. The trimmed length must be exactly 10, and digits
-            ' are not checked.
-            If Len(Trim(txtPRMobileNo.Text)) <> 10 Then
+            ' A mobile, when given, must have a trimmed length of exactly 10; digits are not
+            ' checked.
+            If Trim(txtPRMobileNo.Text) <> "" And Len(Trim(txtPRMobileNo.Text)) <> 10 Then
                 MsgBox("Please enter valid 10 digit Mobile Number of the Person Responsible.", MsgBoxStyle.Information)
                 Call ShowDeductorInfo()
                 txtPRMobileNo.Focus()
