@@ -89,8 +89,7 @@ Partial Public Class frmNonSalaryTDS
         strOutDirPath = Mid(strFileName, 1, Len(strFileName) - Len(System.IO.Path.GetFileName(strFileName)))
 
         str27APath = strOutDirPath
-        ' If the user renamed the file, nothing is replaced and this holds the full file path.
-        strCopyChallanPath = Replace(strOutFilePath, Microsoft.VisualBasic.Left(strCompanyInitials, 3) & strFormNo & ".txt", "")
+        strCopyChallanPath = strOutDirPath
         ' File number 2 is opened for output, which creates or truncates the file, and it is not
         ' closed here.
         FileOpen(2, strTemp, OpenMode.Output)
