@@ -64,7 +64,7 @@ Partial Public Class frmNonSalaryTCS
         ' "D:\Returns\ABC27EQ.txt" minus "ABC27EQ.txt" gives "D:\Returns\".
         strOutDirPath = Mid(strOppFilepath, 1, Len(strOppFilepath) - Len(Path.GetFileName(strOppFilepath)))
         str27APath = strOutDirPath
-        strCopyChallanPath = Replace(strOutFilePath, Strings.Left(strDeductorAbb, 3) & strFormNo & ".txt", "")
+        strCopyChallanPath = strOutDirPath
         ' File number 2 is left open when the function returns, and Output mode truncates any
         ' existing file at this path.
         FileOpen(2, strFilepath, OpenMode.Output)
