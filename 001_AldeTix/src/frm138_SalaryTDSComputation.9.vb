@@ -88,6 +88,7 @@ Partial Public Class frm138_SalaryTDSComputation
                                                 sprEntry_Sheet1.Cells(2, 5).BackColor = lblPartialMAtch.BackColor
                                             Else
                                                 sprEntry_Sheet1.Cells(3, 5).Text = "Y"
+                                                sprEntry_Sheet1.Cells(0, 5).Text = ""
                                                 sprEntry_Sheet1.Cells(2, 5).BackColor = lblMatch.BackColor
                                             End If
                                         End If
