@@ -9,6 +9,7 @@ Partial Public Class frm138_SalaryTDSComputation
     Call CheckTDSComputationDeductorInfoTable()
 
     Dim strSqlIns, strQry As String
+    Dim rdrOpen As System.Data.IDataReader = Nothing
     ' Single quotes are doubled so the text values stay inside their SQL literals. Val turns a
     ' non-numeric assessee number into 0.
     strSqlIns = "Select * From TDSComputationDeductorInfoTY " &
@@ -23,6 +24,7 @@ Partial Public Class frm138_SalaryTDSComputation
     If blnIsMySql = False Then
       Dim drRead As SqlDataReader
       drRead = GetReader(strSqlIns)
+      rdrOpen = drRead
       ' Only the first matching row is used. If no row matches, every control keeps the value it
       ' already had.
       If drRead.Read Then
@@ -91,6 +93,7 @@ Partial Public Class frm138_SalaryTDSComputation
     Else
       Dim drRead As MySql.Data.MySqlClient.MySqlDataReader
       drRead = GetReaderMysql(strSqlIns)
+      rdrOpen = drRead
       If drRead.Read Then
         txtPAN.Text = IIf(IsDBNull(drRead.Item("PAN")) = True, "", drRead.Item("PAN"))
         txtTANRegNo.Text = IIf(IsDBNull(drRead.Item("TanRegNo")) = True, "", drRead.Item("TanRegNo"))
@@ -176,6 +179,7 @@ Exit1:
 
     Exit Sub
 Err1:
+    If rdrOpen IsNot Nothing AndAlso Not rdrOpen.IsClosed Then rdrOpen.Close()
     MsgBox("Error at frm138_SalaryTDSComputation : LoadDeductorInfo " & vbCrLf & Err.Description, vbInformation)
     On Error Resume Next
     Resume Exit1
