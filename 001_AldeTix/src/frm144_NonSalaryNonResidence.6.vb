@@ -11,6 +11,7 @@ Partial Public Class frm144_NonSalaryNonResidence
 
     Private Sub LoadDeductorInfo()
         On Error GoTo ErrPart
+        Dim rdrOpen As System.Data.IDataReader = Nothing
         DataGateway.CheckDatabaseConnection()
         CheckTDSComputationDeductorInfoTable()
         ' Apostrophes are doubled so text values stay inside their SQL literals. Val turns a
@@ -22,7 +23,8 @@ Partial Public Class frm144_NonSalaryNonResidence
         ' Both branches map the same columns to the same controls, so a change to one must be made
         ' in the other.
         If blnIsMySql = False Then
-            With Connect.GetReader(strSQL)
+            rdrOpen = Connect.GetReader(strSQL)
+            With rdrOpen
                 ' Only the first matching row is read. If no row matches, every control keeps its
                 ' current value and only the defaults further down apply.
                 If .Read Then
@@ -88,7 +90,8 @@ Partial Public Class frm144_NonSalaryNonResidence
                 .Close()
             End With
         Else
-            With Connect.GetReaderMysql(strSQL)
+            rdrOpen = Connect.GetReaderMysql(strSQL)
+            With rdrOpen
                 ' Keep this mapping in step with the SQL Server branch above.
                 If .Read Then
                     txtPAN.Text = IIf(IsDBNull(.Item("PAN")), "", .Item("PAN"))
@@ -185,6 +188,7 @@ ExitHere:
 
         Exit Sub
 ErrPart:
+        If rdrOpen IsNot Nothing AndAlso Not rdrOpen.IsClosed Then rdrOpen.Close()
         MsgBox("Error at frm144_NonSalaryNonResidence : LoadDeductorInfo " & vbCrLf & Err.Description, MsgBoxStyle.Information)
         Resume ExitHere
     End Sub
