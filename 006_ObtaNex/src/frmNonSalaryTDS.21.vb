@@ -266,7 +266,10 @@ L1:
                     ofdConsolidatedFile.Filter = "TDS Consolidated Files (*.tds)| *.tds"
                     ofdConsolidatedFile.FilterIndex = 1
 
-                    ofdConsolidatedFile.ShowDialog()
+                    If ofdConsolidatedFile.ShowDialog() <> DialogResult.OK Then
+                        FileClose(2)
+                        Exit Sub
+                    End If
 
                     Dim strFolderpath1 As String
                     strFolderpath1 = strSharedFolderPath & "\TDS Consolidate File"
@@ -279,8 +282,6 @@ L1:
                     End If
 
                     strFolderpath1 = strFolderpath1 + "\" + frmAssesseeIndex.txtTAN.Text + "_" + lblFY.Text.Substring(0, 4) + Microsoft.VisualBasic.Right(lblFY.Text, 2) + "_26Q_" + cboQuarter.Text + ".tds"
-                    ' A cancelled dialog leaves FileName empty, so the copy raises an error and
-                    ' the handler ends the method before the return is generated.
                     System.IO.File.Copy(ofdConsolidatedFile.FileName, strFolderpath1)
                     strConsolidateFilePath26Q = strFolderpath1
 
@@ -293,7 +294,10 @@ L1:
                 ofdConsolidatedFile2.Filter = "TDS Consolidated Files (*.tds)| *.tds"
                 ofdConsolidatedFile2.FilterIndex = 1
 
-                ofdConsolidatedFile2.ShowDialog()
+                If ofdConsolidatedFile2.ShowDialog() <> DialogResult.OK Then
+                    FileClose(2)
+                    Exit Sub
+                End If
 
                 Dim strFolderpath2 As String
                 strFolderpath2 = strSharedFolderPath & "\TDS Consolidate File"
