@@ -334,7 +334,10 @@ L1:
 
                     fDialog.Filter = "TDS Consolidated Files (*.tds)| *.tds"
                     fDialog.FilterIndex = 1
-                    fDialog.ShowDialog()
+                    If fDialog.ShowDialog() <> DialogResult.OK Then
+                        FileClose(2)
+                        Exit Sub
+                    End If
 
                     Dim strCopyFilePath As String
 
@@ -359,7 +362,10 @@ L1:
 
                 fDialog.Filter = "TDS Consolidated Files (*.tds)| *.tds"
                 fDialog.FilterIndex = 1
-                fDialog.ShowDialog()
+                If fDialog.ShowDialog() <> DialogResult.OK Then
+                    FileClose(2)
+                    Exit Sub
+                End If
 
                 Dim strCopyFilePath As String
 
