@@ -200,9 +200,10 @@ Partial Public Class frm143_NonSalaryTCS
                     Dim obOpenDialog As New OpenFileDialog
                     obOpenDialog.Filter = "TDS Consolidated Files (*.tds)| *.tds"
                     obOpenDialog.FilterIndex = 1
-                    ' If the dialog is cancelled, FileName is empty and File.Copy raises an error.
-                    ' The handler then ends the method without generating the return.
-                    obOpenDialog.ShowDialog()
+                    If obOpenDialog.ShowDialog() <> DialogResult.OK Then
+                        FileClose(2)
+                        Exit Sub
+                    End If
 
                     Dim strImportedFilePath As String
 
@@ -229,7 +230,10 @@ Partial Public Class frm143_NonSalaryTCS
                 Dim obOpenDialog As New OpenFileDialog
                 obOpenDialog.Filter = "TDS Consolidated Files (*.tds)| *.tds"
                 obOpenDialog.FilterIndex = 1
-                obOpenDialog.ShowDialog()
+                If obOpenDialog.ShowDialog() <> DialogResult.OK Then
+                    FileClose(2)
+                    Exit Sub
+                End If
 
                 Dim strNewConsolidateFile As String
 
