@@ -300,6 +300,7 @@ Partial Public Class frmNonSalaryNonResidence
                     ofd.Filter = "TDS Consolidated Files (*.tds)| *.tds"
                     ofd.FilterIndex = 1
                     If ofd.ShowDialog() <> DialogResult.OK Then
+                        FileClose(2)
                         Exit Sub
                     End If
 
@@ -320,6 +321,7 @@ Partial Public Class frmNonSalaryNonResidence
                 ofd.Filter = "TDS Consolidated Files (*.tds)| *.tds"
                 ofd.FilterIndex = 1
                 If ofd.ShowDialog() <> DialogResult.OK Then
+                    FileClose(2)
                     Exit Sub
                 End If
 
