@@ -194,6 +194,7 @@ Partial Public Class frm140_NonSalaryTDS
                     dlgOpen.Filter = "TDS Consolidated Files (*.tds)| *.tds"
                     dlgOpen.FilterIndex = 1
                     If dlgOpen.ShowDialog() <> DialogResult.OK Then
+                        FileClose(2)
                         Exit Sub
                     End If
                     strExistingTDSFileName = GalreRen_TDS.strSharedFolderPath & "\TDS Consolidate File"
@@ -218,6 +219,7 @@ Partial Public Class frm140_NonSalaryTDS
                 dlgOpen.Filter = "TDS Consolidated Files (*.tds)| *.tds"
                 dlgOpen.FilterIndex = 1
                 If dlgOpen.ShowDialog() <> DialogResult.OK Then
+                    FileClose(2)
                     Exit Sub
                 End If
                 strExistingTDSFileName = GalreRen_TDS.strSharedFolderPath & "\TDS Consolidate File"
