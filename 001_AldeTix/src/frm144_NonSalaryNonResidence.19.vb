@@ -181,7 +181,10 @@ Partial Public Class frm144_NonSalaryNonResidence
                     objGetConsolidateFile = New OpenFileDialog()
                     objGetConsolidateFile.Filter = "TDS Consolidated Files (*.tds)| *.tds"
                     objGetConsolidateFile.FilterIndex = 1
-                    If objGetConsolidateFile.ShowDialog() <> DialogResult.OK Then Exit Sub
+                    If objGetConsolidateFile.ShowDialog() <> DialogResult.OK Then
+                        FileClose(2)
+                        Exit Sub
+                    End If
                     Dim strConsolidateFilePathGet As String = strSharedFolderPath & "\TDS Consolidate File"
                     If Not Directory.Exists(strConsolidateFilePathGet) Then
                         Directory.CreateDirectory(strConsolidateFilePathGet)
@@ -200,7 +203,10 @@ Partial Public Class frm144_NonSalaryNonResidence
                 objGetConsolidateFile = New OpenFileDialog()
                 objGetConsolidateFile.Filter = "TDS Consolidated Files (*.tds)| *.tds"
                 objGetConsolidateFile.FilterIndex = 1
-                If objGetConsolidateFile.ShowDialog() <> DialogResult.OK Then Exit Sub
+                If objGetConsolidateFile.ShowDialog() <> DialogResult.OK Then
+                    FileClose(2)
+                    Exit Sub
+                End If
                 Dim strConsolidateFilePathGet As String = strSharedFolderPath & "\TDS Consolidate File"
                 If Not Directory.Exists(strConsolidateFilePathGet) Then
                     Directory.CreateDirectory(strConsolidateFilePathGet)
