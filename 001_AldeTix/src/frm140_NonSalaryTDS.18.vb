@@ -257,11 +257,12 @@ Partial Public Class frm140_NonSalaryTDS
         ' FileName was cleared above, so a cancelled dialog leaves strCINFileName empty.
         strCINFileName = dlgOpen.FileName
         strCINFilePath = strCINFileName
-        ' From here on errors are skipped, so a failed challan copy does not stop the certificate
-        ' copy.
-        On Error Resume Next
+        If strCINFilePath = "" Then Exit Sub
+        On Error GoTo Line_Import_Error
         objFSO = CreateObject("Scripting.FileSystemObject")
         objFSO.CopyFile(strCINFilePath, Replace(strCopyChallanPath, "\\", "\"))
+        ' From here on errors are skipped.
+        On Error Resume Next
         Target = Path.GetDirectoryName(strCINFilePath) & "\"
 
         CopyNSDLCertificate(Target) ''>> Kept b'coz Preparer may continue to use this version of TDS.<<
