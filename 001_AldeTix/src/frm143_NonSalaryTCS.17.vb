@@ -297,9 +297,7 @@ L1:
 
 
         strCINFilePath = strCINFileName
-
-        ' From here on, errors are ignored. A failed copy or certificate step gives no message.
-        On Error Resume Next
+        If strCINFilePath = "" Then Exit Sub
 
         Dim FSO As Object
 
@@ -307,6 +305,8 @@ L1:
 
         ' Doubled backslashes are collapsed before copying.
         FSO.CopyFile(strCINFilePath, Replace(strCopyChallanPath, "\\", "\"))
+        ' From here on, errors are ignored. A failed certificate step gives no message.
+        On Error Resume Next
         Dim strChallanOutPath As String
         strChallanOutPath = System.IO.Path.GetDirectoryName(strCINFilePath) & "\"
         Call CopyNSDLCertificate(strChallanOutPath)
