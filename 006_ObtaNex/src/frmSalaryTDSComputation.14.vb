@@ -44,9 +44,9 @@ Partial Public Class frmSalaryTDSComputation
             End If
         Else
             If cboQuarter.Text = "All" Then
-                strSql = "Select Distinct TagedChallanID From " & strSalaryTDSTr & " Where AssesseeNo =" & lblAssesseeNo.Text & "   And ReturnType = '" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "'"
+                strSql = "Select Distinct TagedChallanID From " & strSalaryTDSTr & " Where AssesseeNo =" & lblAssesseeNo.Text & "   And ReturnType = '" & cboReturnType.Text & "' And Branch ='" & SqlText(cboBranch.Text) & "'"
             Else
-                strSql = "Select Distinct TagedChallanID From " & strSalaryTDSTr & " Where AssesseeNo =" & lblAssesseeNo.Text & "  And Quarter ='" & cboQuarter.Text & "' And ReturnType = '" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "'"
+                strSql = "Select Distinct TagedChallanID From " & strSalaryTDSTr & " Where AssesseeNo =" & lblAssesseeNo.Text & "  And Quarter ='" & cboQuarter.Text & "' And ReturnType = '" & cboReturnType.Text & "' And Branch ='" & SqlText(cboBranch.Text) & "'"
             End If
         End If
 
