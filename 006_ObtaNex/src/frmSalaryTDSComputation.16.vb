@@ -73,12 +73,13 @@ Partial Public Class frmSalaryTDSComputation
             strFilePath = OpenFileDialog1.FileName
             fileReader = File.OpenText(OpenFileDialog1.FileName)
         End If
+        Try
         ' Declining here leaves the database untouched, because nothing is deleted until the batch
         ' header is read.
         If MsgBox("This will clear Challan Details and TDS Transaction for the Selected Criterion from the Database." & vbCrLf & "Do you want to continue?", MsgBoxStyle.Information + vbYesNo, "GalreRen Forms") = MsgBoxResult.No Then Exit Sub
 
         ' The file type follows only the .tds extension; any other name is treated as a text file.
-        If OpenFileDialog1.FileName.EndsWith(".tds", StringComparison.OrdinalIgnoreCase) Then
+        If strFilePath.EndsWith(".tds", StringComparison.OrdinalIgnoreCase) Then
             strTypeOfFile = "Consolidate"
         Else
             strTypeOfFile = "Text"
@@ -367,7 +368,10 @@ Partial Public Class frmSalaryTDSComputation
         End If
 
         lblStatus.Text = "File Imported Successfully"
-        strConsolidateFilePath24Q = strDefaultFilePath
+        strConsolidateFilePath24Q = strFilePath
+        Finally
+            fileReader.Close()
+        End Try
     End Sub
 
 End Class
