@@ -70,5 +70,33 @@ Public Class SalaryTests
                End Sub)
         Assert.Empty(Ui.Messages)
         Assert.Equal("R SIGNER", CStr(Sql("Select PRName From TDS_Computation_DeductorInfo Where AssesseeNo=" & no & " And Form='24Q' And Quarter='Q4'")))
+    ' A branch typed into the branch box with an apostrophe: the 24Q row saved under it is listed
+    ' again (F6) in its quarter.
+    <Fact>
+    Public Sub Form24Q_RowOfABranchNamedWithAnApostropheIsListed()
+        NewAssessee()
+        Ui.Messages.Clear()
+        Ui.Run(Sub() Click(List(), "lbl24Q4_Click"))
+        Dim q4 = OpenForm("frmSalaryTDSComputation")
+        Dim fy = Ui.Run(Function() Field(Of Control)(q4, "lblFY").Text)
+        Dim day = "15/01/" & fy.Substring(5, 4)
+        Dim listed = Ui.Run(Function()
+                                Field(Of ComboBox)(q4, "cboBranch").Text = "ST. JOHN'S ROAD"
+                                Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(q4, "sprEntry_Sheet1")
+                                sheet.Cells(2, 1).Value = "EMPLOYEE ONE"
+                                sheet.Cells(2, 5).Value = "AAAPE1234E"
+                                sheet.Cells(0, 1).Value = day
+                                sheet.Cells(1, 1).Value = day
+                                sheet.Cells(4, 1).Value = "192A"
+                                sheet.Cells(5, 1).Value = 50000
+                                sheet.Cells(2, 3).Value = 2500
+                                Click(q4, "btnF5_Click")
+                                Click(q4, "btnF6_Click")
+                                Dim list = Field(Of FarPoint.Win.Spread.SheetView)(q4, "sprTransDetails_Sheet1")
+                                Return Enumerable.Range(0, list.RowCount).Any(Function(r) list.Cells(r, 2).Text = "EMPLOYEE ONE")
+                            End Function)
+        Assert.True(listed, "not listed; messages: " & String.Join(" | ", Ui.Messages))
+        Assert.Empty(Ui.Messages)
+        Ui.Run(Sub() q4.Close())
     End Sub
 End Class
