@@ -99,4 +99,39 @@ Public Class SalaryTests
         Assert.Empty(Ui.Messages)
         Ui.Run(Sub() q4.Close())
     End Sub
+
+    ' A saved 24Q row with an empty (NULL) certificate number, as an imported row may have, is
+    ' clicked in the list; the list (F6) is read again afterwards.
+    <Fact>
+    Public Sub Form24Q_ListReadAgainAfterARowWithANullColumnIsClicked()
+        Dim no = NewAssessee()
+        Ui.Run(Sub() Click(List(), "lbl24Q4_Click"))
+        Dim q4 = OpenForm("frmSalaryTDSComputation")
+        Dim fy = Ui.Run(Function() Field(Of Control)(q4, "lblFY").Text)
+        Dim day = "15/01/" & fy.Substring(5, 4)
+        Ui.Run(Sub()
+                   Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(q4, "sprEntry_Sheet1")
+                   sheet.Cells(2, 1).Value = "EMPLOYEE ONE"
+                   sheet.Cells(2, 5).Value = "AAAPE1234E"
+                   sheet.Cells(0, 1).Value = day
+                   sheet.Cells(1, 1).Value = day
+                   sheet.Cells(4, 1).Value = "192A"
+                   sheet.Cells(5, 1).Value = 50000
+                   sheet.Cells(2, 3).Value = 2500
+                   Click(q4, "btnF5_Click")
+               End Sub)
+        Sql("Update `TDS_SalaryTDSTransaction_" & fy & "` Set CertNo=NULL Where AssesseeNo=" & no)
+        Ui.Messages.Clear()
+        Dim listed = Ui.Run(Function()
+                                Click(q4, "btnF6_Click")
+                                Dim list = Field(Of FarPoint.Win.Spread.SheetView)(q4, "sprTransDetails_Sheet1")
+                                list.SetActiveCell(0, 2)
+                                Invoke(q4, "sprTransDetails_SelectionChanged", q4, Nothing)
+                                Click(q4, "btnF6_Click")
+                                Return Enumerable.Range(0, list.RowCount).Any(Function(r) list.Cells(r, 2).Text = "EMPLOYEE ONE")
+                            End Function)
+        Assert.True(listed, "not listed; messages: " & String.Join(" | ", Ui.Messages))
+        Assert.DoesNotContain(Ui.Messages, Function(m) m.Contains("DataReader"))
+        Ui.Run(Sub() q4.Close())
+    End Sub
 End Class
