@@ -134,4 +134,57 @@ Public Class SalaryTests
         Assert.DoesNotContain(Ui.Messages, Function(m) m.Contains("DataReader"))
         Ui.Run(Sub() q4.Close())
     End Sub
+
+    ' An Original 24Q return with a challan prepared for its row (the grid's right-click menu, on
+    ' the date offered) and a second challan typed in, not yet tagged: with all quarters chosen,
+    ' both challans are listed.
+    <Fact>
+    Public Sub Form24Q_AllQuartersListsAnUntaggedChallanBesideATaggedOne()
+        NewAssessee()
+        Ui.Run(Sub() Click(List(), "lbl24Q4_Click"))
+        Dim q4 = OpenForm("frmSalaryTDSComputation")
+        Dim fy = Ui.Run(Function() Field(Of Control)(q4, "lblFY").Text)
+        Dim day = "15/01/" & fy.Substring(5, 4)
+        Dim before = Ui.DialogHandler
+        Ui.DialogHandler = Function(d As Form)
+                               Dim ok = d.Controls.OfType(Of Button)().FirstOrDefault(Function(c) c.Text.Replace("&", "") = "OK")
+                               If ok Is Nothing OrElse Not d.Controls.OfType(Of TextBox)().Any() Then Return before(d)
+                               ok.PerformClick()
+                               Return True
+                           End Function
+        Try
+            Ui.Run(Sub()
+                       Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(q4, "sprEntry_Sheet1")
+                       sheet.Cells(2, 1).Value = "EMPLOYEE ONE"
+                       sheet.Cells(2, 5).Value = "AAAPE1234E"
+                       sheet.Cells(0, 1).Value = day
+                       sheet.Cells(1, 1).Value = day
+                       sheet.Cells(4, 1).Value = "192A"
+                       sheet.Cells(5, 1).Value = 50000
+                       sheet.Cells(2, 3).Value = 2500
+                       Click(q4, "btnF5_Click")
+                       Click(q4, "btnF6_Click")
+                       Click(q4, "PrepareChallanForAllRecordToolStripMenuItem_Click")
+                   End Sub)
+        Finally
+            Ui.DialogHandler = before
+        End Try
+        Ui.Messages.Clear()
+        Dim challans = Ui.Run(Function()
+                                  Dim ch = Field(Of FarPoint.Win.Spread.SheetView)(q4, "sprChallan_Sheet1")
+                                  ch.Cells(0, 12).Value = "0510001"
+                                  ch.Cells(0, 13).Value = "00017"
+                                  ch.Cells(0, 14).Value = "07/02/" & fy.Substring(5, 4)
+                                  ch.Cells(1, 4).Value = 1000
+                                  ch.Cells(1, 10).Value = 1000
+                                  ch.Cells(1, 12).Value = "0510002"
+                                  ch.Cells(1, 13).Value = "00018"
+                                  ch.Cells(1, 14).Value = "10/02/" & fy.Substring(5, 4)
+                                  Click(q4, "btnF4_Click")
+                                  Field(Of ComboBox)(q4, "cboQuarter").SelectedIndex = 0
+                                  Return Enumerable.Range(0, ch.RowCount).Select(Function(r) ch.Cells(r, 13).Text).Where(Function(t) t <> "").OrderBy(Function(t) t).ToArray()
+                              End Function)
+        Assert.Equal({"00017", "00018"}, challans)
+        Ui.Run(Sub() q4.Close())
+    End Sub
 End Class
