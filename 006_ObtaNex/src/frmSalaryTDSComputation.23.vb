@@ -262,6 +262,7 @@ EventErrHand:
 
     Private Sub VerifyPANForSelectedQuarterToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles VerifyPANForSelectedQuarterToolStripMenuItem.Click
         On Error GoTo EventErrHand
+        Dim rdrPAN As IDataReader = Nothing
         ' An expired demo is refused before the wait cursor is set, so this exit needs no cursor
         ' reset.
         If LicenseType = License_Type.DEMO_EXPIRED Then
@@ -333,6 +334,7 @@ EventErrHand:
                 Dim ADOrsArr As SqlDataReader
                 Dim blnPANDeducteeMasterAdd As Boolean
                 ADOrsArr = GetReader(strSQLArr)
+                rdrPAN = ADOrsArr
 
                 FileOpen(3, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1" & "\PANList.txt", OpenMode.Output)
 
@@ -366,6 +368,7 @@ EventErrHand:
                 Dim ADOrsArr As MySql.Data.MySqlClient.MySqlDataReader
                 Dim blnPANDeducteeMasterAdd As Boolean
                 ADOrsArr = GetReaderMysql(strSQLArr)
+                rdrPAN = ADOrsArr
                 FileOpen(3, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1" & "\PANList.txt", OpenMode.Output)
                 Do While ADOrsArr.Read
 
@@ -494,6 +497,7 @@ EventExit:
 
 EventErrHand:
         FileClose(3)
+        If rdrPAN IsNot Nothing AndAlso Not rdrPAN.IsClosed Then rdrPAN.Close()
         MsgBox("frmSalaryTDSComputation - btnVerifyPAN_Click :" & vbCrLf & Err.Description)
         Resume EventExit
     End Sub
