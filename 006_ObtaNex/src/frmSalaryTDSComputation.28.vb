@@ -239,6 +239,7 @@ ErrHand:
             strWebbrowser = "Chrome"
         End If
         Dim mdrive As New DriverForAutomation(strWebbrowser)
+        Try
 
         mdrive.Navigate("https://onlineservices.tin.egov-nsdl.com/etaxnew/tdsnontds.jsp")
         mdrive.PerformScript("sendRequest(281)")
@@ -290,7 +291,9 @@ ErrHand:
 
         mdrive.PerformsendKeysByName("NaturePayment", TaxPro_TDS.EncodeNatureOfPayment(sprChallan_Sheet1.Cells(sprChallan_Sheet1.ActiveRowIndex, 3).Text.ToString))
 
-        mdrive.DisposeForDriver(strWebbrowser)
+        Finally
+            mdrive.DisposeForDriver(strWebbrowser)
+        End Try
 
     End Sub
 
