@@ -308,6 +308,7 @@ ErrHandler:
         strFile = Replace(strOutFilePath, "fvu", "txt")
         If strFile <> "" And sprErrorFile_Sheet1.NonEmptyRowCount > 0 Then
             fileReader = System.IO.File.OpenText(strFile)
+            Try
             Dim strTemp(100) As String
             Do While Not fileReader.EndOfStream
                 ' This keeps the form repainting while a long report is read.
@@ -378,7 +379,9 @@ ErrHandler:
                     End Select
                 End If
             Loop
+            Finally
             fileReader.Close()
+            End Try
         End If
     End Sub
 
