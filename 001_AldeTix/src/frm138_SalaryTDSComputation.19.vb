@@ -76,6 +76,7 @@ Partial Public Class frm138_SalaryTDSComputation
             End If
 
             strDepositDate = InputBox("Enter the Date in which you want to prepare Challan", "TaxPro e-TDS Corporate", Date.Today.ToString("dd/MM/yyyy"))
+            If strDepositDate = "" Then Exit Sub
             If IsDate(strDepositDate) = False Then
                 strDepositDate = Date.Today.ToString("dd/MM/yyyy")
             End If
@@ -93,7 +94,8 @@ Partial Public Class frm138_SalaryTDSComputation
                             strMajorHead = sprTransDetails_Sheet1.Cells(i, 8).Text
                             strMajorHead1 = "021-NonCompany"
                         End If
-                        If strSelIDs = "" Then
+                        If Val(sprTransDetails_Sheet1.Cells(i, 18).Value) > 0 Then
+                        ElseIf strSelIDs = "" Then
                             strSelIDs = sprTransDetails_Sheet1.Cells(i, 0).Text
                         Else
                             strSelIDs = strSelIDs & ", " & sprTransDetails_Sheet1.Cells(i, 0).Text
@@ -129,7 +131,8 @@ Partial Public Class frm138_SalaryTDSComputation
                             strMajorHead = sprTransDetails_Sheet1.Cells(intFilteredRows(i), 8).Text
                             strMajorHead1 = "021-NonCompany"
                         End If
-                        If strSelIDs = "" Then
+                        If Val(sprTransDetails_Sheet1.Cells(intFilteredRows(i), 18).Value) > 0 Then
+                        ElseIf strSelIDs = "" Then
                             strSelIDs = sprTransDetails_Sheet1.Cells(intFilteredRows(i), 0).Text
                         Else
                             strSelIDs = strSelIDs & ", " & sprTransDetails_Sheet1.Cells(intFilteredRows(i), 0).Text
@@ -304,6 +307,7 @@ Partial Public Class frm138_SalaryTDSComputation
         End If
 
         strDepositDate = InputBox("Enter the Date in which you want to prepare Challan", "TaxPro e-TDS Corporate", Date.Today.ToString("dd/MM/yyyy"))
+        If strDepositDate = "" Then Exit Sub
         If IsDate(strDepositDate) = False Then
             strDepositDate = Date.Today.ToString("dd/MM/yyyy")
         End If
