@@ -63,6 +63,7 @@ Partial Public Class frmNonSalaryNonResidence
             End If
             Dim strDepositDate As String
             strDepositDate = InputBox("Enter the Date in which you want to prepare Challan", "TaxPro e-TDS Corporate", Date.Today.ToString("dd/MM/yyyy"))
+            If strDepositDate = "" Then Exit Sub
             If IsDate(strDepositDate) = False Then strDepositDate = Date.Today.ToString("dd/MM/yyyy")
             strSql = "Select * From TDS_ComputationChallan " & _
                                     " Where AssesseeNo =" & lblAssesseeNo.Text & " And FY = '" & lblFY.Text & "'  And Quarter ='" & cboQuarter.Text & _
@@ -282,6 +283,7 @@ Partial Public Class frmNonSalaryNonResidence
         End If
         Dim strDepositDate As String
         strDepositDate = InputBox("Enter the Date in which you want to prepare Challan", "TaxPro e-TDS Corporate", Date.Today.ToString("dd/MM/yyyy"))
+        If strDepositDate = "" Then Exit Sub
         If IsDate(strDepositDate) = False Then strDepositDate = Date.Today.ToString("dd/MM/yyyy")
         strSql = "Select * From TDS_ComputationChallan " & _
                                 " Where AssesseeNo =" & lblAssesseeNo.Text & " And FY = '" & lblFY.Text & "'  And Quarter ='" & cboQuarter.Text & _
