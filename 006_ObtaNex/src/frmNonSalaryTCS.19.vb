@@ -98,9 +98,10 @@ Partial Public Class frmNonSalaryTCS
 
                 Dim strChallanPrepareDate As String
 
-                ' InputBox returns an empty string on Cancel. That fails IsDate, so Cancel falls
-                ' back to today's date and the challan is still prepared.
+                ' InputBox returns an empty string on Cancel, which stops the challan. Any other
+                ' text that is not a date falls back to today's date.
                 strChallanPrepareDate = InputBox("Enter the Date in which you want to prepare Challan", "GalreRen e-TDS Corporate", Date.Today.ToString("dd/MM/yyyy"))
+                If strChallanPrepareDate = "" Then GoTo LineExit
 
                 If IsDate(strChallanPrepareDate) = False Then
                     strChallanPrepareDate = Date.Today.ToString("dd/MM/yyyy")
@@ -417,6 +418,7 @@ LineError:
         Dim strChallanPrepareDate As String
 
         strChallanPrepareDate = InputBox("Enter the Date in which you want to prepare Challan", "GalreRen e-TDS Corporate", Date.Today.ToString("dd/MM/yyyy"))
+        If strChallanPrepareDate = "" Then GoTo LineExit
 
         If IsDate(strChallanPrepareDate) = False Then
             strChallanPrepareDate = Date.Today.ToString("dd/MM/yyyy")
