@@ -90,9 +90,10 @@ Partial Public Class frmNonSalaryTDS
                 End If
             End If
 
-            ' Cancelling the box returns an empty string, which fails IsDate. The challan date
-            ' then falls back to today instead of the handler stopping.
+            ' Cancelling the box returns an empty string, which stops the handler. Any other
+            ' text that is not a date falls back to today.
             strTransactionDate = InputBox("Enter the Date in which you want to prepare Challan", "GalreRen e-TDS Corporate", System.DateTime.Today.ToString("dd/MM/yyyy"))
+            If strTransactionDate = "" Then Exit Sub
             If IsDate(strTransactionDate) = False Then
                 strTransactionDate = System.DateTime.Today.ToString("dd/MM/yyyy")
             End If
@@ -420,8 +421,9 @@ ErrHandler:
             End If
         End If
 
-        ' An invalid or cancelled entry falls back to today's date in dd/MM/yyyy form.
+        ' Cancel stops the handler. An invalid entry falls back to today's date in dd/MM/yyyy form.
         strTransactionDate = InputBox("Enter the Date in which you want to prepare Challan", "GalreRen e-TDS Corporate", System.DateTime.Today.ToString("dd/MM/yyyy"))
+        If strTransactionDate = "" Then Exit Sub
         If IsDate(strTransactionDate) = False Then
             strTransactionDate = System.DateTime.Today.ToString("dd/MM/yyyy")
         End If
