@@ -90,9 +90,10 @@ Partial Public Class frm140_NonSalaryTDS
             End If
         End If
 
-        ' An empty or unparseable entry, including Cancel, silently becomes today's date in
+        ' Cancel stops the challan. Any other unparseable entry silently becomes today's date in
         ' dd/MM/yyyy form.
         strDateOfDeposit = InputBox("Enter the Date in which you want to prepare Challan", "TaxPro e-TDS Corporate", Date.Today.ToString("dd/MM/yyyy"))
+        If strDateOfDeposit = "" Then Exit Sub
 
         If IsDate(strDateOfDeposit) = False Then
             strDateOfDeposit = Date.Today.ToString("dd/MM/yyyy")
