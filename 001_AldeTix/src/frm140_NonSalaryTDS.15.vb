@@ -273,9 +273,10 @@ Err_ReadBatchHeader:
             If blnChallanCreated = True Then
                 If MsgBox("This will prepare the Challan for only those record for which challan not prepared." & vbCrLf & "You might have select the record for which challan is already prepared.", MsgBoxStyle.Information + MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
             End If
-            ' A cancelled box returns an empty string, which fails IsDate. Cancelling or typing a
-            ' non-date therefore uses today's date and does not stop the challan.
+            ' A cancelled box returns an empty string, which stops the challan. Typing a
+            ' non-date uses today's date.
             strChallanDate = InputBox("Enter the Date in which you want to prepare Challan", "GalreRen e-TDS Corporate", Date.Today.ToString("dd/MM/yyyy"))
+            If strChallanDate = "" Then Exit Sub
             If Not IsDate(strChallanDate) Then
                 strChallanDate = Date.Today.ToString("dd/MM/yyyy")
             End If
