@@ -68,10 +68,11 @@ Partial Public Class frm144_NonSalaryNonResidence
                 End If
             End If
 
-            ' A cancelled or unreadable entry falls back to today's date in dd/MM/yyyy form. The
-            ' text is kept as typed. That same string goes into the interest calculation and into
-            ' both date columns of the challan.
+            ' Cancel stops the challan. An unreadable entry falls back to today's date in
+            ' dd/MM/yyyy form. The text is kept as typed. That same string goes into the interest
+            ' calculation and into both date columns of the challan.
             strChallanDate = InputBox("Enter the Date in which you want to prepare Challan", "GalreRen e-TDS Corporate", Date.Today.ToString("dd/MM/yyyy"))
+            If strChallanDate = "" Then Exit Sub
             If IsDate(strChallanDate) = False Then
                 strChallanDate = Date.Today.ToString("dd/MM/yyyy")
             End If
@@ -338,6 +339,7 @@ Partial Public Class frm144_NonSalaryNonResidence
             End If
         End If
         strChallanDate = InputBox("Enter the Date in which you want to prepare Challan", "GalreRen e-TDS Corporate", Date.Today.ToString("dd/MM/yyyy"))
+        If strChallanDate = "" Then Exit Sub
         If IsDate(strChallanDate) = False Then
             strChallanDate = Date.Today.ToString("dd/MM/yyyy")
         End If
