@@ -84,7 +84,7 @@ Partial Public Class frm138_SalaryTDSComputation
         ' give "12, Sky Tower, Andheri, Mumbai - Maharashtra".
         Dim mWork As String = txtFlatNo.Text
         If mWork <> "" Then
-            mWork = mWork & ", " & txtPremise.Text
+            If txtPremise.Text <> "" Then mWork = mWork & ", " & txtPremise.Text
         Else
             mWork = txtPremise.Text
         End If
