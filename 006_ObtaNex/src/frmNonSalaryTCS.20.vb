@@ -61,11 +61,11 @@ Partial Public Class frmNonSalaryTCS
         Report.SetCrText(Report.ReportToView, "txtName", txtDeductorName.Text)
 
         ' The address joins flat, premise, road, area and city with ", ", and the state is added
-        ' with " - ". Road, area, city and state are left out when they are empty.
+        ' with " - ". Premise, road, area, city and state are left out when they are empty.
         Dim strAddress As String
         strAddress = txtFlatNo.Text
         If strAddress <> "" Then
-            strAddress = strAddress & ", " & txtPremise.Text
+            If txtPremise.Text <> "" Then strAddress = strAddress & ", " & txtPremise.Text
         Else
             strAddress = txtPremise.Text
         End If
