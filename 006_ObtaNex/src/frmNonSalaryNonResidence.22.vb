@@ -69,7 +69,7 @@ Partial Public Class frmNonSalaryNonResidence
         ' flat 12, Tower A, Pune and MH give "12, Tower A, Pune - MH".
         strAddress = txtFlatNo.Text
         If strAddress <> "" Then
-            strAddress = strAddress & ", " & txtPremise.Text
+            If txtPremise.Text <> "" Then strAddress = strAddress & ", " & txtPremise.Text
         Else
             strAddress = txtPremise.Text
         End If
