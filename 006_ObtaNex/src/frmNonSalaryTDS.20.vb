@@ -79,7 +79,11 @@ Partial Public Class frmNonSalaryTDS
         ' separator. With only Road "MG Road", City "Pune" and State "Maharashtra" filled, the
         ' result is "MG Road, Pune - Maharashtra".
         strAddress = txtFlatNo.Text
-        If strAddress <> "" Then strAddress = strAddress & ", " & txtPremise.Text Else strAddress = txtPremise.Text
+        If strAddress <> "" Then
+            If txtPremise.Text <> "" Then strAddress = strAddress & ", " & txtPremise.Text
+        Else
+            strAddress = txtPremise.Text
+        End If
         If strAddress <> "" Then
             If txtRoad.Text <> "" Then strAddress = strAddress & ", " & txtRoad.Text
         Else
