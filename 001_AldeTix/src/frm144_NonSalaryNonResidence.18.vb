@@ -64,7 +64,7 @@ Partial Public Class frm144_NonSalaryNonResidence
         ' the address starts at the first non-empty one.
         Dim strAddress As String = txtFlatNo.Text
         If strAddress <> "" Then
-            strAddress = strAddress & ", " & txtPremise.Text
+            If txtPremise.Text <> "" Then strAddress = strAddress & ", " & txtPremise.Text
         Else
             strAddress = txtPremise.Text
         End If
