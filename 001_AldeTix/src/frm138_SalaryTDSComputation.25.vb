@@ -156,6 +156,7 @@ Partial Public Class frm138_SalaryTDSComputation
         If (strTextFileName <> "" And sprErrorFile_Sheet1.NonEmptyRowCount > 0) Then
 
             srInputFile = System.IO.File.OpenText(strTextFileName)
+            Try
             Do Until srInputFile.EndOfStream
                 ' Lets the form repaint while a long file is read. Other events can run during the
                 ' loop.
@@ -234,7 +235,9 @@ Partial Public Class frm138_SalaryTDSComputation
                     End Select
                 End If
             Loop
+            Finally
             srInputFile.Close()
+            End Try
         End If
     End Sub
     Private Sub btnValidate_Click(sender As Object, e As EventArgs) Handles btnValidate.Click
