@@ -94,12 +94,13 @@ Public Module Returns
                     End Sub)
     End Sub
 
-    ''' <summary>Runs the action on the UI thread; an input box it opens is closed, left at its default.</summary>
+    ''' <summary>Runs the action on the UI thread; an input box it opens is answered OK, left at its default (closing it is Cancel).</summary>
     Public Sub LeavingInputBoxes(action As Action)
         Dim before = Ui.DialogHandler
         Ui.DialogHandler = Function(d As Form)
                                If Not d.Controls.Cast(Of Control)().Any(Function(c) TypeOf c Is TextBox) Then Return before(d)
-                               d.Close()
+                               Dim ok = d.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.DialogResult = DialogResult.OK)
+                               If ok IsNot Nothing Then ok.PerformClick() Else d.Close()
                                Return True
                            End Function
         Try
