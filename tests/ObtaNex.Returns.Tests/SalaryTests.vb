@@ -70,6 +70,8 @@ Public Class SalaryTests
                End Sub)
         Assert.Empty(Ui.Messages)
         Assert.Equal("R SIGNER", CStr(Sql("Select PRName From TDS_Computation_DeductorInfo Where AssesseeNo=" & no & " And Form='24Q' And Quarter='Q4'")))
+    End Sub
+
     ' A branch typed into the branch box with an apostrophe: the 24Q row saved under it is listed
     ' again (F6) in its quarter.
     <Fact>
@@ -185,6 +187,75 @@ Public Class SalaryTests
                                   Return Enumerable.Range(0, ch.RowCount).Select(Function(r) ch.Cells(r, 13).Text).Where(Function(t) t <> "").OrderBy(Function(t) t).ToArray()
                               End Function)
         Assert.Equal({"00017", "00018"}, challans)
+    End Sub
+
+    ' A Q4 salary row typed into the entry grid (EMPLOYEE ONE unless named) and saved with F5.
+    Private Shared Sub EnterSalaryRow(sheet As FarPoint.Win.Spread.SheetView, fy As String, Optional name As String = "EMPLOYEE ONE", Optional pan As String = "AAAPE1234E")
+        sheet.Cells(2, 1).Value = name
+        sheet.Cells(2, 5).Value = pan
+        sheet.Cells(0, 1).Value = "15/01/" & fy.Substring(5, 4)
+        sheet.Cells(1, 1).Value = "15/01/" & fy.Substring(5, 4)
+        sheet.Cells(4, 1).Value = "192A"
+        sheet.Cells(5, 1).Value = 50000
+        sheet.Cells(2, 3).Value = 2500
+    End Sub
+
+    ' Q4 with EMPLOYEE ONE on the challan prepared for all records; EMPLOYEE TWO is added, both rows
+    ' are picked in the list and a challan is prepared for the selection: EMPLOYEE ONE keeps its
+    ' challan and EMPLOYEE TWO goes on the new one.
+    <Fact>
+    Public Sub Form24Q_ChallanForSelectedRecordsLeavesARowAlreadyChargedOnItsChallan()
+        Dim no = NewAssessee()
+        Ui.Messages.Clear()
+        Dim q4 = SaveQuarter("lbl24Q4_Click", "frmSalaryTDSComputation", 2500, Sub(sheet, fy) EnterSalaryRow(sheet, fy))
+        Dim year = Ui.Run(Function() Field(Of Control)(q4, "lblFY").Text)
+        Dim challanOf = Function(name As String) CStr(Sql("Select TagedChallanID From `TDS_SalaryTDSTransaction_" & year & "` Where AssesseeNo=" & no & " And EmployeeName='" & name & "'"))
+        Dim first = challanOf("EMPLOYEE ONE")
+        LeavingInputBoxes(Sub()
+                              EnterSalaryRow(Field(Of FarPoint.Win.Spread.SheetView)(q4, "sprEntry_Sheet1"), year, "EMPLOYEE TWO", "AAAPE5678F")
+                              Click(q4, "btnF5_Click")
+                              Click(q4, "btnF6_Click")
+                              Dim list = Field(Of FarPoint.Win.Spread.SheetView)(q4, "sprTransDetails_Sheet1")
+                              For r = 0 To list.NonEmptyRowCount - 1
+                                  list.GetType().GetMethod("AddSelection", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(list, New Object() {r, -1, 1, -1})
+                              Next
+                              Click(q4, "PrepareChallanForSelectedRecordToolStripMenuItem_Click")
+                          End Sub)
+        Assert.NotEqual("0", first)
+        Assert.Equal(first, challanOf("EMPLOYEE ONE"))
+        Assert.NotEqual(first, challanOf("EMPLOYEE TWO"))
+        Assert.NotEqual("0", challanOf("EMPLOYEE TWO"))
+        Ui.Run(Sub() q4.Close())
+    End Sub
+
+    ' A saved Q4 row, and Prepare Challan For All Record with Cancel pressed in the date box: no
+    ' challan is saved and the row is left untagged.
+    <Fact>
+    Public Sub Form24Q_ChallanDateCancelled_PreparesNoChallan()
+        Dim no = NewAssessee()
+        Ui.Messages.Clear()
+        Ui.Run(Sub() Click(List(), "lbl24Q4_Click"))
+        Dim q4 = OpenForm("frmSalaryTDSComputation")
+        Dim year = Ui.Run(Function() Field(Of Control)(q4, "lblFY").Text)
+        Ui.Run(Sub()
+                   EnterSalaryRow(Field(Of FarPoint.Win.Spread.SheetView)(q4, "sprEntry_Sheet1"), year)
+                   Click(q4, "btnF5_Click")
+                   Click(q4, "btnF6_Click")
+               End Sub)
+        Dim before = Ui.DialogHandler
+        Ui.DialogHandler = Function(d As Form)
+                               Dim cancel = d.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.DialogResult = DialogResult.Cancel)
+                               If cancel Is Nothing OrElse Not d.Controls.OfType(Of TextBox)().Any() Then Return before IsNot Nothing AndAlso before(d)
+                               cancel.PerformClick()
+                               Return True
+                           End Function
+        Try
+            Ui.Run(Sub() Click(q4, "PrepareChallanForAllRecordToolStripMenuItem_Click"))
+        Finally
+            Ui.DialogHandler = before
+        End Try
+        Assert.Equal(0L, CLng(Sql("Select Count(*) From TDS_ComputationChallan Where AssesseeNo=" & no)))
+        Assert.Equal("0", CStr(Sql("Select IFNULL(TagedChallanID, 0) From `TDS_SalaryTDSTransaction_" & year & "` Where AssesseeNo=" & no)))
         Ui.Run(Sub() q4.Close())
     End Sub
 End Class
