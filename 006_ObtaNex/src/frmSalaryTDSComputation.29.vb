@@ -331,9 +331,11 @@ ErrHandler:
                                 If strTemp(0) = sprErrorFile_Sheet1.Cells(RowNo, 0).Value Then
                                     ' Column 4 of the error grid holds a 1-based challan number. A
                                     ' value of 3 colours challan row 2, and a blank value gives
-                                    ' -1.
+                                    ' -1, which colours no row.
                                     Dim Rowno1 As Int16 = Val(sprErrorFile_Sheet1.Cells(RowNo, 4).Text) - 1
-                                    sprChallan_Sheet1.Rows(Rowno1).BackColor = Color.LightPink
+                                    If Rowno1 >= 0 Then
+                                        sprChallan_Sheet1.Rows(Rowno1).BackColor = Color.LightPink
+                                    End If
                                 End If
                             Next RowNo
                         Case "DD" 'DD - Error in transaction details
