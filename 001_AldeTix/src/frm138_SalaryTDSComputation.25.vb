@@ -191,9 +191,11 @@ Partial Public Class frm138_SalaryTDSComputation
                                     Dim m As Short
 
                                     ' Column 4 of the error grid holds a 1-based challan row
-                                    ' number, so "3" marks sheet row 2.
+                                    ' number, so "3" marks sheet row 2. A blank number marks no row.
                                     m = Val(sprErrorFile_Sheet1.Cells(j, 4).Text) - 1
-                                    sprChallan_Sheet1.Rows(m).BackColor = Color.LightPink
+                                    If m >= 0 Then
+                                        sprChallan_Sheet1.Rows(m).BackColor = Color.LightPink
+                                    End If
                                 End If
 
                             Next j
