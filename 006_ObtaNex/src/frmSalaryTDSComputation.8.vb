@@ -81,7 +81,7 @@ L1:
         ' Dir with the Directory attribute also matches plain files, so a non-empty result means
         ' the PDF (or a folder of that name) exists.
         If Dir(str27APath & strFileName, FileAttribute.Directory) <> "" Then
-            Shell("explorer " & str27APath & strFileName, AppWinStyle.MaximizedFocus)
+            Shell("explorer """ & str27APath & strFileName & """", AppWinStyle.MaximizedFocus)
             GoTo L0
         Else
             MsgBox("Form 27A PDF file not present at " & str27APath & vbCrLf & "First generate the e-TDS FVU File then click this button", MsgBoxStyle.Information)
