@@ -85,7 +85,7 @@ errH:
         ' With the Directory attribute, Dir matches a folder of that name as well as a plain file.
         ' An empty result means neither exists.
         If Dir(str27APath & str27AFile, FileAttribute.Directory) <> "" Then
-            Shell("explorer " & str27APath & str27AFile, AppWinStyle.MaximizedFocus)
+            Shell("explorer """ & str27APath & str27AFile & """", AppWinStyle.MaximizedFocus)
         Else
 
             MsgBox("Form 27A PDF file not present at " & str27APath & vbCrLf & "First generate the e-TDS FVU File then click this button", MsgBoxStyle.Information)
