@@ -218,6 +218,7 @@ L0:
         Exit Sub
 
 L1:
+        If dr IsNot Nothing Then dr.DisposeForDriver(strWebbrowser)
         MsgBox("frmNonSalaryTDS- DownLoadCINFileFromChrome() : " & vbCrLf & Err.Description)
         Resume L0
     End Sub
