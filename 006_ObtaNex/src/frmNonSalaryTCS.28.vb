@@ -214,6 +214,7 @@ L0:
         Exit Sub
 
 L1:
+        If objDriver1 IsNot Nothing Then objDriver1.DisposeForDriver(strWebbrowser)
         MsgBox("frmNonSalaryTCS- DownLoadCINFileFromChrome() : " & vbCrLf & Err.Description)
         Resume L0
 
