@@ -226,6 +226,7 @@ ErrHand:
 ExitHere:
         Exit Sub
 ErrHand:
+        If mdrive IsNot Nothing Then mdrive.DisposeForDriver(strWebbrowser)
         MsgBox("frmSalaryTDSComputation- DownLoadCINFileFromChrome() : " & vbNewLine & Err.Description)
         Resume ExitHere
     End Sub
