@@ -306,6 +306,7 @@ Partial Public Class frm140_NonSalaryTDS
 exit_Handler:
         Exit Sub
 err_Handler:
+        If drv IsNot Nothing Then drv.DisposeForDriver(strWebbrowser)
         MsgBox("frm140_NonSalaryTDS- DownLoadCINFileFromChrome() : " & vbNewLine & Err.Description)
         Resume exit_Handler
     End Sub
