@@ -302,10 +302,9 @@ ErrHandler:
 #Region "Error File"
     Private Sub checkFVUError()
         Dim strFile As String, fileReader As StreamReader, strline As String
-        ' The text report path comes from the output path by swapping every "fvu" for "txt". The
-        ' swap is case-sensitive and also hits folder names, so "C:\out\x.fvu" becomes
-        ' "C:\out\x.txt".
-        strFile = Replace(strOutFilePath, "fvu", "txt")
+        ' The text report sits beside the output file with the same name; only the extension is
+        ' changed.
+        strFile = Path.ChangeExtension(strOutFilePath, "txt")
         If strFile <> "" And sprErrorFile_Sheet1.NonEmptyRowCount > 0 Then
             fileReader = System.IO.File.OpenText(strFile)
             Try
