@@ -54,6 +54,7 @@ Partial Public Class frmNonSalaryTDS
         End While
 
         While frmWeb.WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+            Application.DoEvents()
         End While
 
         frmWeb.WebBrowser1.Document.Forms("tax281").DomElement("TAN").value = frmAssesseeIndex.txtTAN.Text
