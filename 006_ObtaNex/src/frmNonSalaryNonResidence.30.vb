@@ -9,8 +9,7 @@ Partial Public Class frmNonSalaryNonResidence
     Inherits System.Windows.Forms.Form
 
     Private Sub DownLoadCINFileFromChrome()
-        ' With Resume Next, a failing step is skipped and the following steps still run.
-        On Error Resume Next
+        On Error GoTo Err1
         If strWebbrowser = "" Then strWebbrowser = "Chrome"
         Dim autoForChrome = New DriverForAutomation(strWebbrowser)
         autoForChrome.Navigate("https://tin.tin.nsdl.com/oltas/index.html")
@@ -66,6 +65,7 @@ Partial Public Class frmNonSalaryNonResidence
 ExitHere:
         Exit Sub
 Err1:
+        If autoForChrome IsNot Nothing Then autoForChrome.DisposeForDriver(strWebbrowser)
         MsgBox("frmNonSalaryNonResidence- DownLoadCINFileFromChrome() : " & vbNewLine & Err.Description)
         Resume ExitHere
     End Sub
