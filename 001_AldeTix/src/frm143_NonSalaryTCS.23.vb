@@ -145,9 +145,7 @@ L1:
         Resume L0
     End Sub
     Private Sub DownLoadCINFileFromChrome()
-        ' Errors are skipped step by step, so a failed field does not stop the remaining fields
-        ' from being filled.
-        On Error Resume Next
+        On Error GoTo L1
         If strWebbrowser = "" Then strWebbrowser = "Chrome"
         Dim objDriverForAutomation As New DriverForAutomation(strWebbrowser)
         objDriverForAutomation.Navigate("https://tin.tin.nsdl.com/oltas/index.html")
@@ -227,6 +225,8 @@ L1:
 
 L0:
         Exit Sub
+L1:
+        If objDriverForAutomation IsNot Nothing Then objDriverForAutomation.DisposeForDriver(strWebbrowser)
         MsgBox("frm143_NonSalaryTCS- DownLoadCINFileFromChrome() : " & vbCrLf & Err.Description)
         Resume L0
     End Sub
