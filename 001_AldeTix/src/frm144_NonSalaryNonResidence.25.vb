@@ -22,8 +22,7 @@ Partial Public Class frm144_NonSalaryNonResidence
 
     Private Sub DownLoadCINFileFromChrome()
 
-        ' Errors are skipped, so each browser step still runs when an earlier one fails.
-        On Error Resume Next
+        On Error GoTo Errghandler
         Dim intRow As Integer
         Dim dtCIN As Date
         Dim dtmin As Date
@@ -109,6 +108,7 @@ Partial Public Class frm144_NonSalaryNonResidence
 L0:
         Exit Sub
 Errghandler:
+        If DFA IsNot Nothing Then DFA.DisposeForDriver(strWebbrowser)
         MsgBox("frm144_NonSalaryNonResidence- DownLoadCINFileFromChrome() : " & vbCrLf & Err.Description)
         Resume L0
     End Sub
