@@ -156,6 +156,7 @@ Partial Public Class frm138_SalaryTDSComputation
         If (strTextFileName <> "" And sprErrorFile_Sheet1.NonEmptyRowCount > 0) Then
 
             srInputFile = System.IO.File.OpenText(strTextFileName)
+            Try
             Do Until srInputFile.EndOfStream
                 ' Lets the form repaint while a long file is read. Other events can run during the
                 ' loop.
@@ -190,9 +191,11 @@ Partial Public Class frm138_SalaryTDSComputation
                                     Dim m As Short
 
                                     ' Column 4 of the error grid holds a 1-based challan row
-                                    ' number, so "3" marks sheet row 2.
+                                    ' number, so "3" marks sheet row 2. A blank number marks no row.
                                     m = Val(sprErrorFile_Sheet1.Cells(j, 4).Text) - 1
-                                    sprChallan_Sheet1.Rows(m).BackColor = Color.LightPink
+                                    If m >= 0 Then
+                                        sprChallan_Sheet1.Rows(m).BackColor = Color.LightPink
+                                    End If
                                 End If
 
                             Next j
@@ -234,7 +237,9 @@ Partial Public Class frm138_SalaryTDSComputation
                     End Select
                 End If
             Loop
+            Finally
             srInputFile.Close()
+            End Try
         End If
     End Sub
     Private Sub btnValidate_Click(sender As Object, e As EventArgs) Handles btnValidate.Click

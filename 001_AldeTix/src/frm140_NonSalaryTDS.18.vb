@@ -194,6 +194,7 @@ Partial Public Class frm140_NonSalaryTDS
                     dlgOpen.Filter = "TDS Consolidated Files (*.tds)| *.tds"
                     dlgOpen.FilterIndex = 1
                     If dlgOpen.ShowDialog() <> DialogResult.OK Then
+                        FileClose(2)
                         Exit Sub
                     End If
                     strExistingTDSFileName = GalreRen_TDS.strSharedFolderPath & "\TDS Consolidate File"
@@ -218,6 +219,7 @@ Partial Public Class frm140_NonSalaryTDS
                 dlgOpen.Filter = "TDS Consolidated Files (*.tds)| *.tds"
                 dlgOpen.FilterIndex = 1
                 If dlgOpen.ShowDialog() <> DialogResult.OK Then
+                    FileClose(2)
                     Exit Sub
                 End If
                 strExistingTDSFileName = GalreRen_TDS.strSharedFolderPath & "\TDS Consolidate File"
@@ -255,11 +257,12 @@ Partial Public Class frm140_NonSalaryTDS
         ' FileName was cleared above, so a cancelled dialog leaves strCINFileName empty.
         strCINFileName = dlgOpen.FileName
         strCINFilePath = strCINFileName
-        ' From here on errors are skipped, so a failed challan copy does not stop the certificate
-        ' copy.
-        On Error Resume Next
+        If strCINFilePath = "" Then Exit Sub
+        On Error GoTo Line_Import_Error
         objFSO = CreateObject("Scripting.FileSystemObject")
         objFSO.CopyFile(strCINFilePath, Replace(strCopyChallanPath, "\\", "\"))
+        ' From here on errors are skipped.
+        On Error Resume Next
         Target = Path.GetDirectoryName(strCINFilePath) & "\"
 
         CopyNSDLCertificate(Target) ''>> Kept b'coz Preparer may continue to use this version of TDS.<<

@@ -306,6 +306,7 @@ Partial Public Class frm140_NonSalaryTDS
 exit_Handler:
         Exit Sub
 err_Handler:
+        If drv IsNot Nothing Then drv.DisposeForDriver(strWebbrowser)
         MsgBox("frm140_NonSalaryTDS- DownLoadCINFileFromChrome() : " & vbNewLine & Err.Description)
         Resume exit_Handler
     End Sub
@@ -317,6 +318,7 @@ err_Handler:
     Public Sub EpaymentByChrome()
         If strWebbrowser = "" Then strWebbrowser = "Chrome"
         Dim drv As New DriverForAutomation(strWebbrowser)
+        Try
 
         drv.Navigate("https://onlineservices.tin.egov-nsdl.com/etaxnew/tdsnontds.jsp")
 
@@ -368,7 +370,9 @@ err_Handler:
         ' Column 3 holds the nature-of-payment text. It is encoded before being typed into the
         ' portal.
         drv.PerformsendKeysByName("NaturePayment", EncodeNatureOfPayment(sprChallan_Sheet1.Cells(sprChallan_Sheet1.ActiveRowIndex, 3).Text.ToString))
-        drv.DisposeForDriver(strWebbrowser)
+        Finally
+            drv.DisposeForDriver(strWebbrowser)
+        End Try
     End Sub
 
     Private Sub EPaymentToIncomeTaxPortalToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EPaymentToIncomeTaxPortalToolStripMenuItem.Click

@@ -200,9 +200,10 @@ Partial Public Class frm143_NonSalaryTCS
                     Dim obOpenDialog As New OpenFileDialog
                     obOpenDialog.Filter = "TDS Consolidated Files (*.tds)| *.tds"
                     obOpenDialog.FilterIndex = 1
-                    ' If the dialog is cancelled, FileName is empty and File.Copy raises an error.
-                    ' The handler then ends the method without generating the return.
-                    obOpenDialog.ShowDialog()
+                    If obOpenDialog.ShowDialog() <> DialogResult.OK Then
+                        FileClose(2)
+                        Exit Sub
+                    End If
 
                     Dim strImportedFilePath As String
 
@@ -229,7 +230,10 @@ Partial Public Class frm143_NonSalaryTCS
                 Dim obOpenDialog As New OpenFileDialog
                 obOpenDialog.Filter = "TDS Consolidated Files (*.tds)| *.tds"
                 obOpenDialog.FilterIndex = 1
-                obOpenDialog.ShowDialog()
+                If obOpenDialog.ShowDialog() <> DialogResult.OK Then
+                    FileClose(2)
+                    Exit Sub
+                End If
 
                 Dim strNewConsolidateFile As String
 
@@ -293,9 +297,7 @@ L1:
 
 
         strCINFilePath = strCINFileName
-
-        ' From here on, errors are ignored. A failed copy or certificate step gives no message.
-        On Error Resume Next
+        If strCINFilePath = "" Then Exit Sub
 
         Dim FSO As Object
 
@@ -303,6 +305,8 @@ L1:
 
         ' Doubled backslashes are collapsed before copying.
         FSO.CopyFile(strCINFilePath, Replace(strCopyChallanPath, "\\", "\"))
+        ' From here on, errors are ignored. A failed certificate step gives no message.
+        On Error Resume Next
         Dim strChallanOutPath As String
         strChallanOutPath = System.IO.Path.GetDirectoryName(strCINFilePath) & "\"
         Call CopyNSDLCertificate(strChallanOutPath)

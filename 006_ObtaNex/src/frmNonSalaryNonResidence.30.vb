@@ -9,8 +9,7 @@ Partial Public Class frmNonSalaryNonResidence
     Inherits System.Windows.Forms.Form
 
     Private Sub DownLoadCINFileFromChrome()
-        ' With Resume Next, a failing step is skipped and the following steps still run.
-        On Error Resume Next
+        On Error GoTo Err1
         If strWebbrowser = "" Then strWebbrowser = "Chrome"
         Dim autoForChrome = New DriverForAutomation(strWebbrowser)
         autoForChrome.Navigate("https://tin.tin.nsdl.com/oltas/index.html")
@@ -66,6 +65,7 @@ Partial Public Class frmNonSalaryNonResidence
 ExitHere:
         Exit Sub
 Err1:
+        If autoForChrome IsNot Nothing Then autoForChrome.DisposeForDriver(strWebbrowser)
         MsgBox("frmNonSalaryNonResidence- DownLoadCINFileFromChrome() : " & vbNewLine & Err.Description)
         Resume ExitHere
     End Sub
@@ -76,6 +76,7 @@ Err1:
         If strWebbrowser = "" Then strWebbrowser = "Chrome"
         ' Everything below reads the challan at ActiveRowIndex, so only that one row is paid.
         Dim autoForChrome = New DriverForAutomation(strWebbrowser)
+        Try
         autoForChrome.Navigate("https://onlineservices.tin.egov-nsdl.com/etaxnew/tdsnontds.jsp")
         ' Runs the page's own sendRequest script with 281, the same code passed to loginITD
         ' elsewhere in this form.
@@ -119,7 +120,9 @@ Err1:
         autoForChrome.PerformsendKeysByName("Add_EMAIL", txtEmail.Text)
         autoForChrome.PerformsendKeysByName("Add_MOBILE", frmAssesseeIndex.txtMobile1.Text)
         autoForChrome.PerformsendKeysByName("NaturePayment", EncodeNatureOfPayment(sprChallan_Sheet1.Cells(sprChallan_Sheet1.ActiveRowIndex, 3).Text.ToString))
-        autoForChrome.DisposeForDriver(strWebbrowser)
+        Finally
+            autoForChrome.DisposeForDriver(strWebbrowser)
+        End Try
     End Sub
     Private Sub timFVUZip_Tick(sender As Object, e As EventArgs) Handles timFVUZip.Tick
         ' Errors from GenerateZIPFile are ignored on every tick.

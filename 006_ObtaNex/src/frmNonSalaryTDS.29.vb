@@ -54,6 +54,7 @@ Partial Public Class frmNonSalaryTDS
         End While
 
         While frmWeb.WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+            Application.DoEvents()
         End While
 
         frmWeb.WebBrowser1.Document.Forms("tax281").DomElement("TAN").value = frmAssesseeIndex.txtTAN.Text
@@ -218,6 +219,7 @@ L0:
         Exit Sub
 
 L1:
+        If dr IsNot Nothing Then dr.DisposeForDriver(strWebbrowser)
         MsgBox("frmNonSalaryTDS- DownLoadCINFileFromChrome() : " & vbCrLf & Err.Description)
         Resume L0
     End Sub
@@ -235,6 +237,7 @@ L1:
             strWebbrowser = "Chrome"   ' Default browser
         End If
         Dim dr As New DriverForAutomation(strWebbrowser)
+        Try
         dr.Navigate("https://onlineservices.tin.egov-nsdl.com/etaxnew/tdsnontds.jsp")
         dr.PerformScript("sendRequest(281)")
 
@@ -285,7 +288,9 @@ L1:
         ' The nature-of-payment code from column 3 is typed into the field, not set directly.
         dr.PerformsendKeysByName("NaturePayment", EncodeNatureOfPayment(sprChallan_Sheet1.Cells(sprChallan_Sheet1.ActiveRowIndex, 3).Text.ToString))
 
-        dr.DisposeForDriver(strWebbrowser)
+        Finally
+            dr.DisposeForDriver(strWebbrowser)
+        End Try
 
     End Sub
 End Class

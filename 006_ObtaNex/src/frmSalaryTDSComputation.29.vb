@@ -302,12 +302,12 @@ ErrHandler:
 #Region "Error File"
     Private Sub checkFVUError()
         Dim strFile As String, fileReader As StreamReader, strline As String
-        ' The text report path comes from the output path by swapping every "fvu" for "txt". The
-        ' swap is case-sensitive and also hits folder names, so "C:\out\x.fvu" becomes
-        ' "C:\out\x.txt".
-        strFile = Replace(strOutFilePath, "fvu", "txt")
+        ' The text report sits beside the output file with the same name; only the extension is
+        ' changed.
+        strFile = Path.ChangeExtension(strOutFilePath, "txt")
         If strFile <> "" And sprErrorFile_Sheet1.NonEmptyRowCount > 0 Then
             fileReader = System.IO.File.OpenText(strFile)
+            Try
             Dim strTemp(100) As String
             Do While Not fileReader.EndOfStream
                 ' This keeps the form repainting while a long report is read.
@@ -330,9 +330,11 @@ ErrHandler:
                                 If strTemp(0) = sprErrorFile_Sheet1.Cells(RowNo, 0).Value Then
                                     ' Column 4 of the error grid holds a 1-based challan number. A
                                     ' value of 3 colours challan row 2, and a blank value gives
-                                    ' -1.
+                                    ' -1, which colours no row.
                                     Dim Rowno1 As Int16 = Val(sprErrorFile_Sheet1.Cells(RowNo, 4).Text) - 1
-                                    sprChallan_Sheet1.Rows(Rowno1).BackColor = Color.LightPink
+                                    If Rowno1 >= 0 Then
+                                        sprChallan_Sheet1.Rows(Rowno1).BackColor = Color.LightPink
+                                    End If
                                 End If
                             Next RowNo
                         Case "DD" 'DD - Error in transaction details
@@ -378,7 +380,9 @@ ErrHandler:
                     End Select
                 End If
             Loop
+            Finally
             fileReader.Close()
+            End Try
         End If
     End Sub
 

@@ -11,13 +11,13 @@ Partial Public Class frmWeb
         ' never blocked.
         On Error Resume Next
         If WebBrowser1.Url.ToString().StartsWith("https://portal.incometaxindiaefiling.gov.in/") Then
-            WebBrowser1.Navigate("https://portal.incometaxindiaefiling.gov.in/e-Filing/Logout.html")
             WebBrowser1.Stop()
+            WebBrowser1.Navigate("https://portal.incometaxindiaefiling.gov.in/e-Filing/Logout.html")
         Else
             ' The lookup page is reset only while no activity is in progress.
             If Not blnActivityProgress = True Then
-                WebBrowser1.Navigate("https://onlineservices.tin.egov-nsdl.com/etaxnew/tdsnontds.jsp")
                 WebBrowser1.Stop()
+                WebBrowser1.Navigate("https://onlineservices.tin.egov-nsdl.com/etaxnew/tdsnontds.jsp")
             End If
         End If
     End Sub

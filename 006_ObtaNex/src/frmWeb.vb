@@ -115,7 +115,7 @@ Partial Public Class frmWeb
             WebBrowser1.Document.Forms("Login").DomElement.userName.value = strLoginID
             WebBrowser1.Document.Forms("Login").DomElement.password.value = strPassword
 
-        ElseIf blnLoginPage = True And lblForm.Text = "15H" And e.Url.ToString.StartsWith("https://portal.incometaxindiaefiling.gov.in/e-Filing/MyServices/SubmitForm15GHLink.html") Then
+        ElseIf blnLoginPage = True And lblForm.Text = "15H" And e.Url.ToString.StartsWith("https://portal.incometaxindiaefiling.gov.in/e-Filing/MyAccount/MyAccountHome.html") Then
             For i = 0 To WebBrowser1.Document.GetElementsByTagName("a").Count - 1
                 strBook = WebBrowser1.Document.GetElementsByTagName("a").Item(i).GetAttribute("href")
                 If strBook.StartsWith("https://portal.incometaxindiaefiling.gov.in/e-Filing/MyServices/SubmitForm15GHLink.html") Then
@@ -455,27 +455,27 @@ Partial Public Class frmWeb
             WebBrowser1.Document.GetElementById("PAN_PRF_IDNTY").SetAttribute("Value", frmForm49A.cboProofIdentity.Text)
             WebBrowser1.Document.GetElementById("PAN_PRF_ADDR").SetAttribute("Value", frmForm49A.cboProofAddress.Text)
             WebBrowser1.Document.GetElementById("PAN_VERIFY_CAPACITY").SetAttribute("Value", "07")
-            WebBrowser1.Document.GetElementById("PAN_R_COUNTRY").SetAttribute("Value", "AR")
+            WebBrowser1.Document.GetElementById("PAN_R_COUNTRY").SetAttribute("Value", "India")
 
 
         ElseIf e.Url.ToString = "https://tin.tin.nsdl.com/oltas/servlet/TanSearch" Then
-            WebBrowser1.Document.Forms.GetElementsByName("TAN_NO")(0).InnerText = frmAssesseeIndex.txtTAN.Text
+            WebBrowser1.Document.All.GetElementsByName("TAN_NO")(0).InnerText = frmAssesseeIndex.txtTAN.Text
             ' The search runs from 1 April of the year in the first four characters of cboFY up to
             ' today. "2023-24" gives "01/04/2023", and both dates are split into day, month and
             ' year boxes.
             Dim StrFromDt As String = "01/04/" & Microsoft.VisualBasic.Left(frmAssesseeIndex.cboFY.Text, 4)
             Dim strToDt As String = Format(Now, "dd/MM/yyyy")
-            WebBrowser1.Document.Forms("TAN_FROM_DT_DD").InnerText = Microsoft.VisualBasic.Left(StrFromDt, 2)
+            WebBrowser1.Document.All.GetElementsByName("TAN_FROM_DT_DD")(0).InnerText = Microsoft.VisualBasic.Left(StrFromDt, 2)
 
-            WebBrowser1.Document.Forms("TAN_FROM_DT_MM").InnerText = Mid(StrFromDt, 4, 2)
+            WebBrowser1.Document.All.GetElementsByName("TAN_FROM_DT_MM")(0).InnerText = Mid(StrFromDt, 4, 2)
 
-            WebBrowser1.Document.Forms("TAN_FROM_DT_YY").InnerText = Microsoft.VisualBasic.Right(StrFromDt, 4)
+            WebBrowser1.Document.All.GetElementsByName("TAN_FROM_DT_YY")(0).InnerText = Microsoft.VisualBasic.Right(StrFromDt, 4)
 
-            WebBrowser1.Document.Forms("TAN_TO_DT_DD").InnerText = Microsoft.VisualBasic.Left(strToDt, 2)
+            WebBrowser1.Document.All.GetElementsByName("TAN_TO_DT_DD")(0).InnerText = Microsoft.VisualBasic.Left(strToDt, 2)
 
-            WebBrowser1.Document.Forms("TAN_TO_DT_MM").InnerText = Mid(strToDt, 4, 2)
+            WebBrowser1.Document.All.GetElementsByName("TAN_TO_DT_MM")(0).InnerText = Mid(strToDt, 4, 2)
 
-            WebBrowser1.Document.Forms("TAN_TO_DT_YY").InnerText = Microsoft.VisualBasic.Right(strToDt, 4)
+            WebBrowser1.Document.All.GetElementsByName("TAN_TO_DT_YY")(0).InnerText = Microsoft.VisualBasic.Right(strToDt, 4)
 
             WebBrowser1.Document.Forms("DOWLOADFILE").InvokeMember("disabled")
             WebBrowser1.Document.Forms("DOWLOADFILE").InvokeMember("submit")
@@ -494,12 +494,14 @@ Partial Public Class frmWeb
                 Application.DoEvents()
             End While
             While WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+                Application.DoEvents()
             End While
             WebBrowser1.Document.Forms("tax281").DomElement.TAN.value = frmChallan281.txtTAN.Text
             ' blur runs the page's own handler for the TAN field, as leaving the field by hand
             ' would.
             WebBrowser1.Document.Forms("tax281").DomElement.TAN.blur()
             While WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+                Application.DoEvents()
             End While
 
             If frmChallan281.radCompany.Checked = True Then
@@ -637,6 +639,7 @@ Partial Public Class frmWeb
                 Application.DoEvents()
             End While
             While WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+                Application.DoEvents()
             End While
             WebBrowser1.Document.Forms("tax280").DomElement.PAN.focus()
             WebBrowser1.Document.Forms("tax280").DomElement.PAN.value = frmChallan280.txtPAN.Text
@@ -652,6 +655,7 @@ Partial Public Class frmWeb
                 Application.DoEvents()
             End While
             While WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+                Application.DoEvents()
             End While
         ElseIf lblChallan.Text = "282" And Microsoft.VisualBasic.Left(e.Url.ToString, 55) = "https://onlineservices.tin.egov-nsdl.com/etaxnew/PopSer" Then
             If frmChallan282.radAdvTax.Checked = True Then
@@ -665,6 +669,7 @@ Partial Public Class frmWeb
                 Application.DoEvents()
             End While
             While WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+                Application.DoEvents()
             End While
             ' Index 0 of the 282 major head list is written only for securities transaction tax.
             ' The other heads use indexes 1 to 6. With no radio checked, no major head is set.
@@ -725,6 +730,7 @@ Partial Public Class frmWeb
                 Application.DoEvents()
             End While
             While WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+                Application.DoEvents()
             End While
             WebBrowser1.Document.Forms("tax282").DomElement.PAN.focus()
             WebBrowser1.Document.Forms("tax282").DomElement.PAN.value = frmChallan282.txtPAN.Text
@@ -738,6 +744,7 @@ Partial Public Class frmWeb
                 Application.DoEvents()
             End While
             While WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+                Application.DoEvents()
             End While
         ElseIf lblChallan.Text = "284" And e.Url.ToString.StartsWith("https://onlineservices.tin.egov-nsdl.com/etaxnew/PopServlet") = True Then
             ' 109 goes to MinorHead(0) and 108 to MinorHead(1), the reverse of their numeric
@@ -787,6 +794,7 @@ Partial Public Class frmWeb
                 Application.DoEvents()
             End While
             While WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+                Application.DoEvents()
             End While
             WebBrowser1.Document.Forms("tax284").DomElement.PAN.focus()
             WebBrowser1.Document.Forms("tax284").DomElement.PAN.value = frmChallan284.txtPAN.Text
@@ -800,6 +808,7 @@ Partial Public Class frmWeb
                 Application.DoEvents()
             End While
             While WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+                Application.DoEvents()
             End While
         ElseIf lblChallan.Text = "285" And Microsoft.VisualBasic.Left(e.Url.ToString, 55) = "https://onlineservices.tin.egov-nsdl.com/etaxnew/PopSer" Then
             On Error Resume Next
@@ -834,6 +843,7 @@ Partial Public Class frmWeb
                 Application.DoEvents()
             End While
             While WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+                Application.DoEvents()
             End While
             WebBrowser1.Document.Forms("tax285").DomElement.PAN.focus()
             WebBrowser1.Document.Forms("tax285").DomElement.PAN.value = frmChallan285.txtPAN.Text
@@ -863,6 +873,7 @@ Partial Public Class frmWeb
                 Application.DoEvents()
             End While
             While WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+                Application.DoEvents()
             End While
             ' Splits the total across the page's crore, lakh, thousand, hundred, ten and one
             ' boxes, largest first. For 12345678: 1 crore leaves 2345678, 23 lakh leaves 45678, 45
@@ -943,6 +954,7 @@ Partial Public Class frmWeb
                 Application.DoEvents()
             End While
             While WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+                Application.DoEvents()
             End While
             WebBrowser1.Document.Forms("tax286").DomElement.PAN.focus()
             WebBrowser1.Document.Forms("tax286").DomElement.PAN.value = frmChallan286.txtPAN.Text
@@ -958,6 +970,7 @@ Partial Public Class frmWeb
                 Application.DoEvents()
             End While
             While WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+                Application.DoEvents()
             End While
 
         ElseIf lblChallan.Text = "287" And Microsoft.VisualBasic.Left(e.Url.ToString, 55) = "https://onlineservices.tin.egov-nsdl.com/etaxnew/PopSer" Then
@@ -1000,6 +1013,7 @@ Partial Public Class frmWeb
                 Application.DoEvents()
             End While
             While WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+                Application.DoEvents()
             End While
             ' After the wait, PAN is written again only on the path without a pending application.
             If frmChallan287.chkAppliedForPAN.Checked = False Then
@@ -1016,6 +1030,7 @@ Partial Public Class frmWeb
                 Application.DoEvents()
             End While
             While WebBrowser1.ReadyState <> WebBrowserReadyState.Complete
+                Application.DoEvents()
             End While
 
         ElseIf e.Url.ToString = "https://tin.tin.nsdl.com/pan2/servlet/NewPanCorrect" Then
@@ -1110,8 +1125,8 @@ Partial Public Class frmWeb
             If UCase(Mid(frmPANCorrectionForm.txtPAN.Text, 4, 1)) <> "P" Then 'Type of entity
                 WebBrowser1.Document.Forms("newPanCorrect").DomElement.PAN_CMNC_ADDR_CHK.value = "Y"
                 WebBrowser1.Document.Forms("newPanCorrect").DomElement.PAN_CMNC_ADDR_CHK.Checked = True
-                WebBrowser1.Document.Forms("newPanCorrect").DomElement.PAN_CMNC_ADDR_FLG.value = "O"
-                WebBrowser1.Document.Forms("newPanCorrect").DomElement.PAN_CMNC_ADDR_FLG.Checked = True
+                WebBrowser1.Document.Forms("newPanCorrect").DomElement.PAN_CMNC_ADDR_FLG(1).value = "O"
+                WebBrowser1.Document.Forms("newPanCorrect").DomElement.PAN_CMNC_ADDR_FLG(1).Checked = True
                 WebBrowser1.Document.Forms("newPanCorrect").DomElement.PAN_OFF_NM.value = frmPANCorrectionForm.txtOffName.Text 'Office Name
                 WebBrowser1.Document.Forms("newPanCorrect").DomElement.PAN_RO1_ADDR1.value = frmPANCorrectionForm.txtOffFlat.Text 'Office Flat
                 WebBrowser1.Document.Forms("newPanCorrect").DomElement.PAN_RO1_ADDR2.value = frmPANCorrectionForm.txtOffPremises.Text 'Office Premises

@@ -51,6 +51,26 @@ Public Class PanTanTests
         CloseForm("frmPANCorrectionForm")
     End Sub
 
+    ' A PAN correction printed in its report layout shows the mother's first and middle names
+    ' after her last name (boxes 26 and 51 of her row).
+    <Fact>
+    Public Sub PANCorrection_MothersFirstAndMiddleName_ArePrinted()
+        TheAssessee()
+        Dim f = OpenByMenu("PANCorrectionToolStripMenuItem_Click", "frmPANCorrectionForm")
+        Ui.Run(Sub()
+                   Press(f, "btnNew")
+                   SetText(f, "txtCardName", "MOTHER PRINTED")
+                   SetText(f, "txtMotherLastName", "DEVI")
+                   SetText(f, "txtMotherFirstName", "SITA")
+                   SetText(f, "txtMotherMiddleName", "RANI")
+                   Field(Of CheckBox)(f, "chkViewOldForm").Checked = True
+                   Press(f, "btnPrint")
+               End Sub)
+        Assert.Equal("S R", ReportText("txtR26") & " " & ReportText("txtR51"))
+        CloseForm("frmPrint")
+        CloseForm("frmPANCorrectionForm")
+    End Sub
+
     ' On a new database (the form makes its table when it opens) 49A's first save is kept, and
     ' loaded when the form is opened again.
     <Fact>
@@ -307,5 +327,24 @@ Public Class PanPdfTests
                End Sub)
         Assert.True(IO.File.Exists(file), "no PDF; messages: " & String.Join(" | ", Ui.Messages))
         CloseForm(form)
+    End Sub
+
+    ' A name for the ID card longer than 50 characters takes a third row on the correction's PDF
+    ' form (y 135), rather than being drawn over characters 26 to 50 (y 148).
+    <Fact>
+    Public Sub PANCorrection_LongIdCardName_TakesAThirdRow()
+        TheAssessee()
+        Dim f = OpenByMenu("PANCorrectionToolStripMenuItem_Click", "frmPANCorrectionForm")
+        Dim file = Path.Combine(Application.StartupPath, "Temp", SystemInformation.ComputerName & "-1", "PAN CRF.pdf")
+        IO.File.Delete(file)
+        Ui.Run(Sub()
+                   Press(f, "btnNew")
+                   SetText(f, "txtCardName", "PDF APPLICANT")
+                   SetText(f, "txtAadharName", New String("A"c, 50) & "Z")
+                   Press(f, "btnPreview")
+               End Sub)
+        Dim page = Text.Encoding.ASCII.GetString(New iTextSharp.text.pdf.PdfReader(file).GetPageContent(1))
+        Assert.Matches(" 135 Tm\s*\(Z\)", page)
+        CloseForm("frmPANCorrectionForm")
     End Sub
 End Class
