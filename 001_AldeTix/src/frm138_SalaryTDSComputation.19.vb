@@ -94,13 +94,12 @@ Partial Public Class frm138_SalaryTDSComputation
                             strMajorHead = sprTransDetails_Sheet1.Cells(i, 8).Text
                             strMajorHead1 = "021-NonCompany"
                         End If
-                        If Val(sprTransDetails_Sheet1.Cells(i, 18).Value) > 0 Then
-                        ElseIf strSelIDs = "" Then
-                            strSelIDs = sprTransDetails_Sheet1.Cells(i, 0).Text
-                        Else
-                            strSelIDs = strSelIDs & ", " & sprTransDetails_Sheet1.Cells(i, 0).Text
-                        End If
                         If Val(sprTransDetails_Sheet1.Cells(i, 18).Value) = 0 Then
+                            If strSelIDs = "" Then
+                                strSelIDs = sprTransDetails_Sheet1.Cells(i, 0).Text
+                            Else
+                                strSelIDs = strSelIDs & ", " & sprTransDetails_Sheet1.Cells(i, 0).Text
+                            End If
                             dblTransTotal = 0
                             TotalTDS = TotalTDS + Val(sprTransDetails_Sheet1.Cells(i, 11).Value)
                             TotalTDSSurcharge = TotalTDSSurcharge + Val(sprTransDetails_Sheet1.Cells(i, 12).Value)
@@ -131,13 +130,12 @@ Partial Public Class frm138_SalaryTDSComputation
                             strMajorHead = sprTransDetails_Sheet1.Cells(intFilteredRows(i), 8).Text
                             strMajorHead1 = "021-NonCompany"
                         End If
-                        If Val(sprTransDetails_Sheet1.Cells(intFilteredRows(i), 18).Value) > 0 Then
-                        ElseIf strSelIDs = "" Then
-                            strSelIDs = sprTransDetails_Sheet1.Cells(intFilteredRows(i), 0).Text
-                        Else
-                            strSelIDs = strSelIDs & ", " & sprTransDetails_Sheet1.Cells(intFilteredRows(i), 0).Text
-                        End If
                         If Val(sprTransDetails_Sheet1.Cells(intFilteredRows(i), 18).Value) = 0 Then
+                            If strSelIDs = "" Then
+                                strSelIDs = sprTransDetails_Sheet1.Cells(intFilteredRows(i), 0).Text
+                            Else
+                                strSelIDs = strSelIDs & ", " & sprTransDetails_Sheet1.Cells(intFilteredRows(i), 0).Text
+                            End If
                             dblTransTotal = 0
                             TotalTDS = TotalTDS + Val(sprTransDetails_Sheet1.Cells(intFilteredRows(i), 11).Value)
                             TotalTDSSurcharge = TotalTDSSurcharge + Val(sprTransDetails_Sheet1.Cells(intFilteredRows(i), 12).Value)

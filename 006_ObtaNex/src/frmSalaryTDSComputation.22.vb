@@ -127,13 +127,12 @@ L1:
                             TDSSection = sprTransDetails_Sheet1.Cells(i, 8).Text
                             MajorHead = "021-NonCompany"
                         End If
-                        If Val(sprTransDetails_Sheet1.Cells(i, 18).Value) > 0 Then
-                        ElseIf ChallanTransID1 = "" Then
-                            ChallanTransID1 = sprTransDetails_Sheet1.Cells(i, 0).Text
-                        Else
-                            ChallanTransID1 = ChallanTransID1 & ", " & sprTransDetails_Sheet1.Cells(i, 0).Text
-                        End If
                         If Val(sprTransDetails_Sheet1.Cells(i, 18).Value) = 0 Then
+                            If ChallanTransID1 = "" Then
+                                ChallanTransID1 = sprTransDetails_Sheet1.Cells(i, 0).Text
+                            Else
+                                ChallanTransID1 = ChallanTransID1 & ", " & sprTransDetails_Sheet1.Cells(i, 0).Text
+                            End If
                             TotalIntt = 0
                             TDS = TDS + Val(sprTransDetails_Sheet1.Cells(i, 11).Value)
 
@@ -166,13 +165,12 @@ L1:
                             TDSSection = sprTransDetails_Sheet1.Cells(intRow(i), 8).Text
                             MajorHead = "021-NonCompany"
                         End If
-                        If Val(sprTransDetails_Sheet1.Cells(intRow(i), 18).Value) > 0 Then
-                        ElseIf ChallanTransID1 = "" Then
-                            ChallanTransID1 = sprTransDetails_Sheet1.Cells(intRow(i), 0).Text
-                        Else
-                            ChallanTransID1 = ChallanTransID1 & ", " & sprTransDetails_Sheet1.Cells(intRow(i), 0).Text
-                        End If
                         If Val(sprTransDetails_Sheet1.Cells(intRow(i), 18).Value) = 0 Then
+                            If ChallanTransID1 = "" Then
+                                ChallanTransID1 = sprTransDetails_Sheet1.Cells(intRow(i), 0).Text
+                            Else
+                                ChallanTransID1 = ChallanTransID1 & ", " & sprTransDetails_Sheet1.Cells(intRow(i), 0).Text
+                            End If
                             TotalIntt = 0
                             TDS = TDS + Val(sprTransDetails_Sheet1.Cells(intRow(i), 11).Value)
 
