@@ -81,17 +81,9 @@ Public Class SalaryTests
         Ui.Run(Sub() Click(List(), "lbl24Q4_Click"))
         Dim q4 = OpenForm("frmSalaryTDSComputation")
         Dim fy = Ui.Run(Function() Field(Of Control)(q4, "lblFY").Text)
-        Dim day = "15/01/" & fy.Substring(5, 4)
         Dim listed = Ui.Run(Function()
                                 Field(Of ComboBox)(q4, "cboBranch").Text = "ST. JOHN'S ROAD"
-                                Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(q4, "sprEntry_Sheet1")
-                                sheet.Cells(2, 1).Value = "EMPLOYEE ONE"
-                                sheet.Cells(2, 5).Value = "AAAPE1234E"
-                                sheet.Cells(0, 1).Value = day
-                                sheet.Cells(1, 1).Value = day
-                                sheet.Cells(4, 1).Value = "192A"
-                                sheet.Cells(5, 1).Value = 50000
-                                sheet.Cells(2, 3).Value = 2500
+                                EnterSalaryRow(Field(Of FarPoint.Win.Spread.SheetView)(q4, "sprEntry_Sheet1"), fy)
                                 Click(q4, "btnF5_Click")
                                 Click(q4, "btnF6_Click")
                                 Dim list = Field(Of FarPoint.Win.Spread.SheetView)(q4, "sprTransDetails_Sheet1")
@@ -110,16 +102,8 @@ Public Class SalaryTests
         Ui.Run(Sub() Click(List(), "lbl24Q4_Click"))
         Dim q4 = OpenForm("frmSalaryTDSComputation")
         Dim fy = Ui.Run(Function() Field(Of Control)(q4, "lblFY").Text)
-        Dim day = "15/01/" & fy.Substring(5, 4)
         Ui.Run(Sub()
-                   Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(q4, "sprEntry_Sheet1")
-                   sheet.Cells(2, 1).Value = "EMPLOYEE ONE"
-                   sheet.Cells(2, 5).Value = "AAAPE1234E"
-                   sheet.Cells(0, 1).Value = day
-                   sheet.Cells(1, 1).Value = day
-                   sheet.Cells(4, 1).Value = "192A"
-                   sheet.Cells(5, 1).Value = 50000
-                   sheet.Cells(2, 3).Value = 2500
+                   EnterSalaryRow(Field(Of FarPoint.Win.Spread.SheetView)(q4, "sprEntry_Sheet1"), fy)
                    Click(q4, "btnF5_Click")
                End Sub)
         Sql("Update `TDS_SalaryTDSTransaction_" & fy & "` Set CertNo=NULL Where AssesseeNo=" & no)
@@ -146,31 +130,12 @@ Public Class SalaryTests
         Ui.Run(Sub() Click(List(), "lbl24Q4_Click"))
         Dim q4 = OpenForm("frmSalaryTDSComputation")
         Dim fy = Ui.Run(Function() Field(Of Control)(q4, "lblFY").Text)
-        Dim day = "15/01/" & fy.Substring(5, 4)
-        Dim before = Ui.DialogHandler
-        Ui.DialogHandler = Function(d As Form)
-                               Dim ok = d.Controls.OfType(Of Button)().FirstOrDefault(Function(c) c.Text.Replace("&", "") = "OK")
-                               If ok Is Nothing OrElse Not d.Controls.OfType(Of TextBox)().Any() Then Return before(d)
-                               ok.PerformClick()
-                               Return True
-                           End Function
-        Try
-            Ui.Run(Sub()
-                       Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(q4, "sprEntry_Sheet1")
-                       sheet.Cells(2, 1).Value = "EMPLOYEE ONE"
-                       sheet.Cells(2, 5).Value = "AAAPE1234E"
-                       sheet.Cells(0, 1).Value = day
-                       sheet.Cells(1, 1).Value = day
-                       sheet.Cells(4, 1).Value = "192A"
-                       sheet.Cells(5, 1).Value = 50000
-                       sheet.Cells(2, 3).Value = 2500
-                       Click(q4, "btnF5_Click")
-                       Click(q4, "btnF6_Click")
-                       Click(q4, "PrepareChallanForAllRecordToolStripMenuItem_Click")
-                   End Sub)
-        Finally
-            Ui.DialogHandler = before
-        End Try
+        LeavingInputBoxes(Sub()
+                              EnterSalaryRow(Field(Of FarPoint.Win.Spread.SheetView)(q4, "sprEntry_Sheet1"), fy)
+                              Click(q4, "btnF5_Click")
+                              Click(q4, "btnF6_Click")
+                              Click(q4, "PrepareChallanForAllRecordToolStripMenuItem_Click")
+                          End Sub)
         Ui.Messages.Clear()
         Dim challans = Ui.Run(Function()
                                   Dim ch = Field(Of FarPoint.Win.Spread.SheetView)(q4, "sprChallan_Sheet1")
