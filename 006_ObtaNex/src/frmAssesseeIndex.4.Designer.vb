@@ -1,4 +1,0 @@
-Partial Class frmAssesseeIndex
-    Inherits System.Windows.Forms.Form
-
-End Class

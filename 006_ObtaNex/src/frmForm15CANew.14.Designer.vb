@@ -1,4 +1,0 @@
-Partial Class frmForm15CANew
-    Inherits System.Windows.Forms.Form
-
-End Class

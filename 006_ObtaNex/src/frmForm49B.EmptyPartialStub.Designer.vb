@@ -1,4 +1,0 @@
-Partial Class frmForm49B
-    Inherits System.Windows.Forms.Form
-
-End Class
