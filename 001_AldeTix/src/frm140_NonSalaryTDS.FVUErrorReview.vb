@@ -162,7 +162,6 @@ Partial Public Class frm140_NonSalaryTDS
 
 #Region "FVU Error Functionality in grid"
     Private Sub picFVUError_Click(sender As System.Object, e As System.EventArgs) Handles picFVUError.Click
-        'Added on 17-03-2024 for Issue No 2875129
         Dim strFile27APath As String = frmAssesseeIndex.txtTAN.Text & "_140_" & cboQuarter.Text & "_" & Microsoft.VisualBasic.Left(lblFY.Text, 4) & Microsoft.VisualBasic.Right(lblFY.Text, 2) & ".pdf"
         ' The file name is built from TAN, "_140_", the quarter, the first four characters of
         ' lblFY and its last two. With lblFY "2023-24" and quarter Q1 this gives
@@ -192,7 +191,6 @@ Partial Public Class frm140_NonSalaryTDS
     End Sub
 
     Private Sub FVUErrorValidation()
-        'Added on 17-03-2024 for Issue No 2875129
         Dim strFile27APath As String = frmAssesseeIndex.txtTAN.Text & "_140_" & cboQuarter.Text & "_" & Microsoft.VisualBasic.Left(lblFY.Text, 4) & Microsoft.VisualBasic.Right(lblFY.Text, 2) & ".pdf"
 
         If str27APath <> "" Then

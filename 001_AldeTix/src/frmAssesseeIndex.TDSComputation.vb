@@ -66,7 +66,6 @@ Partial Public Class frmAssesseeIndex
                             frm140_NonSalaryTDS.Show()
                             frm140_NonSalaryTDS.BringToFront()
 
-                            'Task#201807060017
                             frm140_NonSalaryTDS.btnAddToMaster.Enabled = False
                             ' A button that is added to this form later stays enabled in read-only
                             ' mode unless it is also added to this list.
@@ -110,7 +109,6 @@ Partial Public Class frmAssesseeIndex
                             frm140_NonSalaryTDS.sprEntry.ContextMenu = Nothing
                             frm140_NonSalaryTDS.sprImport.ContextMenu = Nothing
                             frm140_NonSalaryTDS.sprTransDetails.ContextMenu = Nothing
-                            'Task#201807060017 End
                         Else
 
                             ' Any permission value other than "Yes", "No", "" or "Read Only"
@@ -179,7 +177,6 @@ Partial Public Class frmAssesseeIndex
                             frm138_SalaryTDSComputation.Show()
                             frm138_SalaryTDSComputation.BringToFront()
 
-                            'Task#201807060017
                             frm138_SalaryTDSComputation.btnDownloadChallan.Enabled = False
                             frm138_SalaryTDSComputation.btnF1.Enabled = False
                             frm138_SalaryTDSComputation.btnF10.Enabled = False
@@ -212,7 +209,6 @@ Partial Public Class frmAssesseeIndex
                             frm138_SalaryTDSComputation.sprChallan.ContextMenu = Nothing
                             frm138_SalaryTDSComputation.sprEntry.ContextMenu = Nothing
                             frm138_SalaryTDSComputation.sprTransDetails.ContextMenu = Nothing
-                            'Task#201807060017 End
 
                         Else
 
@@ -281,7 +277,6 @@ Partial Public Class frmAssesseeIndex
                             frm143_NonSalaryTCS.Show()
                             frm143_NonSalaryTCS.BringToFront()
 
-                            'Task#201807060017
                             frm143_NonSalaryTCS.btnDownloadChallan.Enabled = False
                             frm143_NonSalaryTCS.btnF1.Enabled = False
                             frm143_NonSalaryTCS.btnF10.Enabled = False
@@ -314,7 +309,6 @@ Partial Public Class frmAssesseeIndex
                             frm143_NonSalaryTCS.sprChallan.ContextMenu = Nothing
                             frm143_NonSalaryTCS.sprEntry.ContextMenu = Nothing
                             frm143_NonSalaryTCS.sprTransDetails.ContextMenu = Nothing
-                            'Task#201807060017 End
                         Else
 
                             ' Any unrecognised permission value reaches this branch and opens the
@@ -377,7 +371,6 @@ Partial Public Class frmAssesseeIndex
                             frm144_NonSalaryNonResidence.Show()
                             frm144_NonSalaryNonResidence.BringToFront()
 
-                            'Task#201807060017
                             frm144_NonSalaryNonResidence.btnDownloadChallan.Enabled = False
                             frm144_NonSalaryNonResidence.btnF1.Enabled = False
                             frm144_NonSalaryNonResidence.btnF10.Enabled = False
@@ -412,7 +405,6 @@ Partial Public Class frmAssesseeIndex
                             frm144_NonSalaryNonResidence.sprCustomize.ContextMenu = Nothing
                             frm144_NonSalaryNonResidence.sprEntry.ContextMenu = Nothing
                             frm144_NonSalaryNonResidence.sprTransDetails.ContextMenu = Nothing
-                            'Task#201807060017 End
                         Else
 
                             ' Any unrecognised permission value reaches this branch and opens the

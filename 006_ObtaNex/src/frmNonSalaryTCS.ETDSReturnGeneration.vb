@@ -940,7 +940,7 @@ Partial Public Class frmNonSalaryTCS
             End If
             MsgBox("Your file is validating using FVU Version " & strFVUVersion & vbCrLf & "After generation of FVU File, while submission to TIN Center please make sure that same is available with them", MsgBoxStyle.Information)
 
-            'Task#20171004 Update java version
+            'Update java version
             'FVU_Standalone_2017-09.jar " < InFile > " < error Folder > "  " < FVU File > "  "0"  " < FVU VERSION >  "0" "
 
             Dim p As New Process
