@@ -19,13 +19,13 @@ Partial Module GalreRen_TDS
         On Error GoTo EH
         strMarkInvalidPANList = ""
         Dim blnAns As Boolean = False
-        FileOpen(5, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString + "-1\ValidPAN.txt", OpenMode.Output)     'valid pans
-        FileOpen(6, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString + "-1\InValidPAN.txt", OpenMode.Output)  'non repeating invalid pans
-        FileOpen(7, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString + "-1\InValidPANNAME.txt", OpenMode.Output) '10 character PAN + vbtab + Name
+        FileOpen(5, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName + "-1\ValidPAN.txt", OpenMode.Output)     'valid pans
+        FileOpen(6, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName + "-1\InValidPAN.txt", OpenMode.Output)  'non repeating invalid pans
+        FileOpen(7, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName + "-1\InValidPANNAME.txt", OpenMode.Output) '10 character PAN + vbtab + Name
 
 
         Dim objSR As StreamReader
-        objSR = New StreamReader(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString + "-1\PANList.txt")
+        objSR = New StreamReader(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName + "-1\PANList.txt")
 
         Dim strValidPANList As String = ""
         Dim strInValidPANList As String = ""
@@ -448,7 +448,7 @@ EH:
                 If rdrMailManager.Read = True Then
                     ' Never starts a second copy when the mail manager is already running on this
                     ' machine.
-                    If Process.GetProcessesByName("ValviMex2016", My.Computer.Name.ToString).Length > 0 Then
+                    If Process.GetProcessesByName("ValviMex2016", My.Computer.Name).Length > 0 Then
                         rdrMailManager.Close()
                         CmdMailManager = Nothing
                         Exit Sub

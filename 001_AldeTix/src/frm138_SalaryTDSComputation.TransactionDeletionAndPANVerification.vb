@@ -278,8 +278,8 @@ Partial Public Class frm138_SalaryTDSComputation
             "Do you want to continue?"
 
         If MsgBox(strMsg, vbQuestion + vbYesNo) = vbYes Then
-            If Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1") = False Then
-                Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1")
+            If Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1") = False Then
+                Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1")
             End If
 
             If blnIsMySql = False Then
@@ -300,7 +300,7 @@ Partial Public Class frm138_SalaryTDSComputation
 
             objF = CreateObject("Scripting.FileSystemObject")
 
-            For Each f In My.Computer.FileSystem.GetFiles(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-" & "1")
+            For Each f In My.Computer.FileSystem.GetFiles(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-" & "1")
                 My.Computer.FileSystem.DeleteFile(f)
             Next
 
@@ -309,7 +309,7 @@ Partial Public Class frm138_SalaryTDSComputation
             Call CheckDatabaseConnection()
             If blnIsMySql = False Then
                 cnPAN = GetReader(strSQL)
-                FileOpen(3, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1\PANList.txt", OpenMode.Output)
+                FileOpen(3, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\PANList.txt", OpenMode.Output)
                 Do While cnPAN.Read
                     strPAN = Trim(IIf(IsDBNull(cnPAN("PAN")) = True, "", cnPAN("PAN")))
                     strName = Trim(IIf(IsDBNull(cnPAN("EmployeeName")) = True, "", cnPAN("EmployeeName")))
@@ -331,7 +331,7 @@ Partial Public Class frm138_SalaryTDSComputation
                 cnPAN.Close()
             Else
                 daPAN = GetReaderMysql(strSQL)
-                FileOpen(3, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1\PANList.txt", OpenMode.Output)
+                FileOpen(3, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\PANList.txt", OpenMode.Output)
                 Do While daPAN.Read
                     strPAN = Trim(IIf(IsDBNull(daPAN("PAN")) = True, "", daPAN("PAN")))
                     strName = Trim(IIf(IsDBNull(daPAN("EmployeeName")) = True, "", daPAN("EmployeeName")))
@@ -363,14 +363,14 @@ Partial Public Class frm138_SalaryTDSComputation
                 strReceivedPANList = ""
                 strPANList = ""
 
-                If Dir(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1\ValidPAN.txt", FileAttribute.Directory) <> "" Then
+                If Dir(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\ValidPAN.txt", FileAttribute.Directory) <> "" Then
                     dsDeduct = New DataTable
 
                     strSQL = "Select ID,AssesseeNo, FormNo,PAN,DeducteeName,PANVerified From TDS_DeducteeDetails Where AssesseeNo = " & lblAssesseeNo.Text & " And FormNo='24Q' "
                     Call CheckDatabaseConnection()
                     dsDeduct = GetTable(strSQL)
 
-                    Dim tsv = objF.OpenTextFile(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1\ValidPAN.txt", 1, 0)
+                    Dim tsv = objF.OpenTextFile(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\ValidPAN.txt", 1, 0)
 
                     Do Until tsv.AtEndOfStream = True
                         f = tsv.ReadLine
@@ -400,9 +400,9 @@ Partial Public Class frm138_SalaryTDSComputation
                 End If
 
 
-                If Dir(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1\InValidPAN.txt", FileAttribute.Directory) <> "" Then
+                If Dir(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\InValidPAN.txt", FileAttribute.Directory) <> "" Then
 
-                    tsf = objF.OpenTextFile(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1\InValidPAN.txt", 1, 0)
+                    tsf = objF.OpenTextFile(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\InValidPAN.txt", 1, 0)
 
                     Do Until tsf.AtEndOfStream = True
                         strInvalidPANList = strInvalidPANList + tsf.ReadLine

@@ -283,8 +283,8 @@ ErrExit:
 
         ' A temp folder named after the machine keeps the files of different computers apart when
         ' they share the application folder.
-        If (Not System.IO.Directory.Exists(Application.StartupPath & "\Temp\" & System.Windows.Forms.SystemInformation.ComputerName.ToString & "-1")) Then
-            System.IO.Directory.CreateDirectory(Application.StartupPath & "\Temp\" & System.Windows.Forms.SystemInformation.ComputerName.ToString & "-1")
+        If (Not System.IO.Directory.Exists(Application.StartupPath & "\Temp\" & System.Windows.Forms.SystemInformation.ComputerName & "-1")) Then
+            System.IO.Directory.CreateDirectory(Application.StartupPath & "\Temp\" & System.Windows.Forms.SystemInformation.ComputerName & "-1")
         End If
 
         Dim TableNameTransaction As String
@@ -310,7 +310,7 @@ ErrExit:
 
         ' Clears files left from an earlier run, so an old ValidPAN.txt or InValidPAN.txt is never
         ' read as this run's response.
-        For Each foundfile As String In My.Computer.FileSystem.GetFiles(Application.StartupPath & "\Temp\" & System.Windows.Forms.SystemInformation.ComputerName.ToString & "-1")
+        For Each foundfile As String In My.Computer.FileSystem.GetFiles(Application.StartupPath & "\Temp\" & System.Windows.Forms.SystemInformation.ComputerName & "-1")
             My.Computer.FileSystem.DeleteFile(foundfile)
         Next
 
@@ -321,7 +321,7 @@ ErrExit:
         If blnIsMySql = False Then
             Dim rd As SqlClient.SqlDataReader
             rd = GetReader(strSQL)
-            FileOpen(3, System.Windows.Forms.Application.StartupPath & "\Temp\" & System.Windows.Forms.SystemInformation.ComputerName.ToString & "-1\PANList.txt", OpenMode.Output)
+            FileOpen(3, System.Windows.Forms.Application.StartupPath & "\Temp\" & System.Windows.Forms.SystemInformation.ComputerName & "-1\PANList.txt", OpenMode.Output)
             While rd.Read
                 strOldPAN = Trim(IIf(IsDBNull(rd.Item("PAN")) = True, "", rd.Item("PAN")))
                 strDeducteeName = Trim(IIf(IsDBNull(rd.Item("DeducteeName")) = True, "", rd.Item("DeducteeName")))
@@ -346,7 +346,7 @@ ErrExit:
         Else
             Dim rd As MySql.Data.MySqlClient.MySqlDataReader
             rd = GetReaderMysql(strSQL)
-            FileOpen(3, System.Windows.Forms.Application.StartupPath & "\Temp\" & System.Windows.Forms.SystemInformation.ComputerName.ToString & "-1\PANList.txt", OpenMode.Output)
+            FileOpen(3, System.Windows.Forms.Application.StartupPath & "\Temp\" & System.Windows.Forms.SystemInformation.ComputerName & "-1\PANList.txt", OpenMode.Output)
             While rd.Read
                 strOldPAN = Trim(IIf(IsDBNull(rd.Item("PAN")) = True, "", rd.Item("PAN")))
                 strDeducteeName = Trim(IIf(IsDBNull(rd.Item("DeducteeName")) = True, "", rd.Item("DeducteeName")))
@@ -369,7 +369,7 @@ ErrExit:
             lblStatus.Text = "PAN File : Response Received"
             strOldPAN = ""
 
-            If Dir(Application.StartupPath & "\Temp\" & System.Windows.Forms.SystemInformation.ComputerName.ToString & "-1\" & "ValidPAN.txt", vbDirectory) <> "" Then
+            If Dir(Application.StartupPath & "\Temp\" & System.Windows.Forms.SystemInformation.ComputerName & "-1\" & "ValidPAN.txt", vbDirectory) <> "" Then
                 Dim ds As New DataTable
                 ' Loads the whole 26Q master for this assessee, so that verified PANs can be
                 ' matched and then written back with the same query.
@@ -378,7 +378,7 @@ ErrExit:
                 ds = GetTable(strSQL)
 
                 Dim f1
-                f1 = fs.OpenTextFile(Application.StartupPath & "\Temp\" & System.Windows.Forms.SystemInformation.ComputerName.ToString & "-1\" & "ValidPAN.txt", 1, 0)
+                f1 = fs.OpenTextFile(Application.StartupPath & "\Temp\" & System.Windows.Forms.SystemInformation.ComputerName & "-1\" & "ValidPAN.txt", 1, 0)
 
                 While Not (f1.AtEndOfStream)
                     Dim s As String = f1.ReadLine
@@ -413,9 +413,9 @@ ErrExit:
                 ' Writes the new and updated master rows back using the query that loaded them.
                 UpdateDataSet(strSQL, ds)
             End If
-            If Dir(Application.StartupPath & "\Temp\" & System.Windows.Forms.SystemInformation.ComputerName.ToString & "-1\" & "InValidPAN.txt", vbDirectory) <> "" Then
+            If Dir(Application.StartupPath & "\Temp\" & System.Windows.Forms.SystemInformation.ComputerName & "-1\" & "InValidPAN.txt", vbDirectory) <> "" Then
                 Dim f1
-                f1 = fs.OpenTextFile(Application.StartupPath & "\Temp\" & System.Windows.Forms.SystemInformation.ComputerName.ToString & "-1\" & "InValidPAN.txt", 1, 0)
+                f1 = fs.OpenTextFile(Application.StartupPath & "\Temp\" & System.Windows.Forms.SystemInformation.ComputerName & "-1\" & "InValidPAN.txt", 1, 0)
 
                 While Not (f1.AtEndOfStream)
                     strList = strList + f1.ReadLine

@@ -40,8 +40,8 @@ Partial Public Class frm143_NonSalaryTCS
         If MsgBox(strOLD, MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
             ' The work folder is named after the computer, so machines that share the same
             ' StartupPath keep their PAN files apart.
-            If Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1") = False Then
-                Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1")
+            If Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1") = False Then
+                Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1")
             End If
 
             Dim strSQL As String
@@ -78,7 +78,7 @@ Partial Public Class frm143_NonSalaryTCS
 
             ' Clears the folder before each run, so a ValidPAN.txt or InValidPAN.txt left from an
             ' earlier run cannot be read as this run's result.
-            For Each foundFile As String In My.Computer.FileSystem.GetFiles(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1")
+            For Each foundFile As String In My.Computer.FileSystem.GetFiles(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1")
                 My.Computer.FileSystem.DeleteFile(foundFile)
             Next
 
@@ -93,7 +93,7 @@ Partial Public Class frm143_NonSalaryTCS
             If blnIsMySql = False Then
                 dr = GetReader(strSQL)
 
-                FileOpen(3, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1\PANList.txt", OpenMode.Output)
+                FileOpen(3, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\PANList.txt", OpenMode.Output)
 
                 Do While dr.Read
                     strVERIFIEDPAN = Trim(IIf(IsDBNull(dr("PAN")), "", dr("PAN")))
@@ -127,7 +127,7 @@ Partial Public Class frm143_NonSalaryTCS
             Else
                 myReader = GetReaderMysql(strSQL)
 
-                FileOpen(3, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1\PANList.txt", OpenMode.Output)
+                FileOpen(3, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\PANList.txt", OpenMode.Output)
 
                 Do While myReader.Read
                     strVERIFIEDPAN = Trim(IIf(IsDBNull(myReader("PAN")), "", myReader("PAN")))
@@ -172,7 +172,7 @@ Partial Public Class frm143_NonSalaryTCS
 
                 ' Dir returns "" when the file is absent, so an empty or missing response file is
                 ' simply skipped.
-                If Dir(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1\ValidPAN.txt", FileAttribute.Directory) <> "" Then
+                If Dir(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\ValidPAN.txt", FileAttribute.Directory) <> "" Then
                     Dim strPANON As String
                     Dim dt As New DataTable
                     Dim dw As DataRow
@@ -187,7 +187,7 @@ Partial Public Class frm143_NonSalaryTCS
 
                     dt = GetTable(strSQL)
 
-                    dsValid = objFSO.OpenTextFile(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1\ValidPAN.txt", 1, 0)
+                    dsValid = objFSO.OpenTextFile(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\ValidPAN.txt", 1, 0)
 
                     Do While Not dsValid.AtEndOfStream
                         strPANON = dsValid.ReadLine
@@ -234,9 +234,9 @@ Partial Public Class frm143_NonSalaryTCS
                 End If
 
 
-                If Dir(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1\InValidPAN.txt", FileAttribute.Directory) <> "" Then
+                If Dir(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\InValidPAN.txt", FileAttribute.Directory) <> "" Then
 
-                    ds = objFSO.OpenTextFile(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1\InValidPAN.txt", 1, 0)
+                    ds = objFSO.OpenTextFile(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\InValidPAN.txt", 1, 0)
 
                     Do While Not ds.AtEndOfStream
                         strOLD = strOLD & ds.ReadLine

@@ -353,8 +353,8 @@ L1:
 
         ' The folder name includes the computer name, so machines sharing one install folder do
         ' not use each other's files.
-        If System.IO.Directory.Exists(System.Windows.Forms.Application.StartupPath & "\Temp\" & System.Windows.Forms.SystemInformation.ComputerName.ToString & "-1") = False Then
-            System.IO.Directory.CreateDirectory(System.Windows.Forms.Application.StartupPath & "\Temp\" & System.Windows.Forms.SystemInformation.ComputerName.ToString & "-1")
+        If System.IO.Directory.Exists(System.Windows.Forms.Application.StartupPath & "\Temp\" & System.Windows.Forms.SystemInformation.ComputerName & "-1") = False Then
+            System.IO.Directory.CreateDirectory(System.Windows.Forms.Application.StartupPath & "\Temp\" & System.Windows.Forms.SystemInformation.ComputerName & "-1")
         End If
 
         Dim strSQL As String = ""
@@ -391,7 +391,7 @@ L1:
         Dim objFileO = CreateObject("Scripting.FileSystemObject")
         ' The per-computer temp folder is emptied before each run, so ValidPAN.txt and
         ' InValidPAN.txt from an earlier run cannot be read as this run's response.
-        For Each FI In My.Computer.FileSystem.GetFiles(System.Windows.Forms.Application.StartupPath & "\Temp\" & System.Windows.Forms.SystemInformation.ComputerName.ToString & "-1")
+        For Each FI In My.Computer.FileSystem.GetFiles(System.Windows.Forms.Application.StartupPath & "\Temp\" & System.Windows.Forms.SystemInformation.ComputerName & "-1")
             My.Computer.FileSystem.DeleteFile(FI)
         Next
 
@@ -409,7 +409,7 @@ L1:
         If blnIsMySql = False Then
             dr = GetReader(strSQL)
 
-            FileOpen(3, System.Windows.Forms.Application.StartupPath & "\Temp\" & System.Windows.Forms.SystemInformation.ComputerName.ToString & "-1\PANList.txt", OpenMode.Output)
+            FileOpen(3, System.Windows.Forms.Application.StartupPath & "\Temp\" & System.Windows.Forms.SystemInformation.ComputerName & "-1\PANList.txt", OpenMode.Output)
 
             While dr.Read
                 strPAN = Trim(IIf(IsDBNull(dr("PAN")) = True, "", dr("PAN")))
@@ -444,7 +444,7 @@ L1:
         Else
             drM = GetReaderMysql(strSQL)
 
-            FileOpen(3, System.Windows.Forms.Application.StartupPath & "\Temp\" & System.Windows.Forms.SystemInformation.ComputerName.ToString & "-1\PANList.txt", OpenMode.Output)
+            FileOpen(3, System.Windows.Forms.Application.StartupPath & "\Temp\" & System.Windows.Forms.SystemInformation.ComputerName & "-1\PANList.txt", OpenMode.Output)
 
             While drM.Read
                 strPAN = Trim(IIf(IsDBNull(drM("PAN")) = True, "", drM("PAN")))
@@ -483,7 +483,7 @@ L1:
 
             Dim strRes As String = ""
 
-            If Dir(System.Windows.Forms.Application.StartupPath & "\Temp\" & System.Windows.Forms.SystemInformation.ComputerName.ToString & "-1\ValidPAN.txt", FileAttribute.Directory) <> "" Then
+            If Dir(System.Windows.Forms.Application.StartupPath & "\Temp\" & System.Windows.Forms.SystemInformation.ComputerName & "-1\ValidPAN.txt", FileAttribute.Directory) <> "" Then
 
                 Dim odt As New DataTable
 
@@ -494,7 +494,7 @@ L1:
                 Dim objStream As Object
                 Dim odr1 As DataRow
 
-                objStream = objFileO.OpenTextFile(System.Windows.Forms.Application.StartupPath & "\Temp\" & System.Windows.Forms.SystemInformation.ComputerName.ToString & "-1\ValidPAN.txt", 1, 0)
+                objStream = objFileO.OpenTextFile(System.Windows.Forms.Application.StartupPath & "\Temp\" & System.Windows.Forms.SystemInformation.ComputerName & "-1\ValidPAN.txt", 1, 0)
 
                 Dim strMainAddress As String
 
@@ -539,9 +539,9 @@ L1:
 
             '=========================== WORK ON INVALID PAN LIST AND UPDATE IT IN HTML FOR INVALID PAN ========================
 
-            If Dir(System.Windows.Forms.Application.StartupPath & "\Temp\" & System.Windows.Forms.SystemInformation.ComputerName.ToString & "-1\InValidPAN.txt", FileAttribute.Directory) <> "" Then
+            If Dir(System.Windows.Forms.Application.StartupPath & "\Temp\" & System.Windows.Forms.SystemInformation.ComputerName & "-1\InValidPAN.txt", FileAttribute.Directory) <> "" Then
 
-                Dim objStreamInvalid = objFileO.OpenTextFile(System.Windows.Forms.Application.StartupPath & "\Temp\" & System.Windows.Forms.SystemInformation.ComputerName.ToString & "-1\InValidPAN.txt", 1, 0)
+                Dim objStreamInvalid = objFileO.OpenTextFile(System.Windows.Forms.Application.StartupPath & "\Temp\" & System.Windows.Forms.SystemInformation.ComputerName & "-1\InValidPAN.txt", 1, 0)
                 Dim strInvalidPAN As String
                 While Not objStreamInvalid.AtEndOfStream
 

@@ -546,7 +546,7 @@ L1:
         If FolderDialog.ShowDialog() <> DialogResult.OK Then Exit Sub
         If (FolderDialog.SelectedPath.Contains(":\") And Not GalreRenClient_Installation) And GalreRenServer_Installation Then
             txtSharedPath.Text = FolderDialog.SelectedPath
-            txtSharedPath.Text = FolderDialog.SelectedPath.ToString.Replace(FolderDialog.SelectedPath.ToString.Substring(0, 3), "\\" & SystemInformation.ComputerName.ToString & "\")
+            txtSharedPath.Text = FolderDialog.SelectedPath.ToString.Replace(FolderDialog.SelectedPath.ToString.Substring(0, 3), "\\" & SystemInformation.ComputerName & "\")
         Else
 
             txtSharedPath.Text = FolderDialog.SelectedPath

@@ -90,7 +90,7 @@ Partial Public Class frmApplicationSetting
             End If
             ' An empty saved server PC name falls back to this computer's name.
             If txtMachineName.Text = "" Then
-                txtMachineName.Text = System.Windows.Forms.SystemInformation.ComputerName.ToString
+                txtMachineName.Text = System.Windows.Forms.SystemInformation.ComputerName
             End If
 
             If dsApplicationSetting.Tables(0).select("KeyName ='CompanyName'").Length > 0 Then
@@ -167,7 +167,7 @@ Partial Public Class frmApplicationSetting
                 txtMachineNameMySql.Text = dsApplicationSetting.Tables(0).select("KeyName ='ServerPCName'")(0)("KeyValue")
             End If
             If txtMachineNameMySql.Text = "" Then
-                txtMachineNameMySql.Text = System.Windows.Forms.SystemInformation.ComputerName.ToString
+                txtMachineNameMySql.Text = System.Windows.Forms.SystemInformation.ComputerName
             End If
 
         End If

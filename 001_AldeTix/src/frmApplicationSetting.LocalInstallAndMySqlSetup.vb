@@ -39,8 +39,8 @@ Partial Public Class frmApplicationSetting
         Dim uc As UpdateConstants
         ' Overwrites whatever server name was entered with the local machine's SQLExpress
         ' instance.
-        txtServerNameWithInstance.Text = System.Windows.Forms.SystemInformation.ComputerName.ToString & "\SQLExpress"
-        txtMachineName.Text = System.Windows.Forms.SystemInformation.ComputerName.ToString
+        txtServerNameWithInstance.Text = System.Windows.Forms.SystemInformation.ComputerName & "\SQLExpress"
+        txtMachineName.Text = System.Windows.Forms.SystemInformation.ComputerName
         cboAuthenticationMode.SelectedIndex = 0 'SQL setup
         If txtSharedPath.Text = "" Then
             ' This replaces the L1 handler while the shared path is read from the registry, so

@@ -11,7 +11,7 @@ Partial Public Class frmAssesseeIndex
         ' One ThemeIndex row is kept per computer name, so the theme choice follows the machine,
         ' not the user. Single quotes in the name are doubled to keep the SQL string literal
         ' intact.
-        Sql1 = "Select * From ThemeIndex Where ComputerName ='" & My.Computer.Name.ToString.Replace("'", "''") & "'"
+        Sql1 = "Select * From ThemeIndex Where ComputerName ='" & My.Computer.Name.Replace("'", "''") & "'"
         dt = Connect.GetTable(Sql1)
         Dim blnFlag As Boolean = False
         If dt.Rows.Count = 0 Then
@@ -20,9 +20,9 @@ Partial Public Class frmAssesseeIndex
         ' The lookup decides between insert and update, so choosing a theme again rewrites the
         ' existing row instead of adding a second row for the same computer.
         If blnFlag = True Then 'No record Found, add new record
-            Sql1 = "Insert INTO ThemeIndex (ComputerName,Theme) Values('" & My.Computer.Name.ToString.Replace("'", "''") & "', " & intIndex.ToString & ")"
+            Sql1 = "Insert INTO ThemeIndex (ComputerName,Theme) Values('" & My.Computer.Name.Replace("'", "''") & "', " & intIndex.ToString & ")"
         Else 'Update existing 
-            Sql1 = "Update ThemeIndex Set Theme=" & intIndex.ToString & " Where ComputerName='" & My.Computer.Name.ToString.Replace("'", "''") & "'"
+            Sql1 = "Update ThemeIndex Set Theme=" & intIndex.ToString & " Where ComputerName='" & My.Computer.Name.Replace("'", "''") & "'"
         End If
         Connect.RunSql(Sql1)
     End Sub

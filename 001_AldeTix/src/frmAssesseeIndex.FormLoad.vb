@@ -39,7 +39,7 @@ Partial Public Class frmAssesseeIndex
         GalreRen_TDS.blnUpdateSW = True
         cboFY.Items.AddRange(GalreRen_TDS.strFYList)
 
-        GalreRen_TDS.strComputerName = My.Computer.Name.ToString
+        GalreRen_TDS.strComputerName = My.Computer.Name
         If Dir(Application.StartupPath & "\ApplicationSetting.xml", FileAttribute.Normal) <> "" Then
             Dim XmlPath As String = Application.StartupPath & "\ApplicationSetting.xml"
             'Pull settings from the correct location
@@ -362,7 +362,7 @@ Partial Public Class frmAssesseeIndex
             Dim strSQL As String
             ' Single quotes in the computer name are doubled so the name stays inside the SQL
             ' string literal.
-            strSQL = "Select Theme From ThemeIndex Where ComputerName ='" & My.Computer.Name.ToString.Replace("'", "''") & "'"
+            strSQL = "Select Theme From ThemeIndex Where ComputerName ='" & My.Computer.Name.Replace("'", "''") & "'"
             Dim dt As DataTable
             dt = Connect.GetTable(strSQL)
             If dt.Rows.Count > 0 Then
@@ -477,8 +477,8 @@ Partial Public Class frmAssesseeIndex
 
         ' Only files directly inside this computer's "-1" temp folder are removed. Subfolders are
         ' left in place.
-        If Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1") Then
-            Dim strFiles() As String = Directory.GetFiles(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1")
+        If Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1") Then
+            Dim strFiles() As String = Directory.GetFiles(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1")
             For Each str As String In strFiles
                 File.Delete(str)
             Next

@@ -19,12 +19,12 @@ Partial Public Class frmForm137_24G
             ' The verification name and place default to the responsible person's name and city.
             txtVerName.Text = rsTmp.Rows(0)("PRName").ToString()
             txtPRDesignation.Text = rsTmp.Rows(0)("PRDesignation").ToString()
-            txtPRAddress1.Text = rsTmp.Rows(0)("PRFlat").ToString.ToString()
-            txtPRAddress2.Text = rsTmp.Rows(0)("PRPremises").ToString.ToString()
-            txtPRAddress3.Text = rsTmp.Rows(0)("PRRoad").ToString.ToString()
-            txtPRAddress4.Text = rsTmp.Rows(0)("PRArea").ToString.ToString()
-            txtPRCity.Text = rsTmp.Rows(0)("PRCity").ToString.ToString()
-            txtPlace.Text = rsTmp.Rows(0)("PRCity").ToString.ToString()
+            txtPRAddress1.Text = rsTmp.Rows(0)("PRFlat").ToString()
+            txtPRAddress2.Text = rsTmp.Rows(0)("PRPremises").ToString()
+            txtPRAddress3.Text = rsTmp.Rows(0)("PRRoad").ToString()
+            txtPRAddress4.Text = rsTmp.Rows(0)("PRArea").ToString()
+            txtPRCity.Text = rsTmp.Rows(0)("PRCity").ToString()
+            txtPlace.Text = rsTmp.Rows(0)("PRCity").ToString()
 
             ' A stored UTTARANCHAL is shown as UTTARAKHAND, any other non-empty state is set as
             ' text, and an empty one clears the selection.
@@ -62,8 +62,8 @@ Partial Public Class frmForm137_24G
 
             ' An empty MinistryCode leaves the sub-ministry combo as it was rather than clearing
             ' it.
-            If rsTmp.Rows(0)("MinistryCode").ToString.ToString <> "" Then
-                cboSubMinistry.Text = rsTmp.Rows(0)("MinistryCode").ToString.ToString
+            If rsTmp.Rows(0)("MinistryCode").ToString <> "" Then
+                cboSubMinistry.Text = rsTmp.Rows(0)("MinistryCode").ToString
             End If
 
             txtSubMinistryNameOther.Text = rsTmp.Rows(0)("MinistryOtherName").ToString
@@ -100,10 +100,10 @@ L6:
         If rsTmp.Rows.Count > 0 Then
             msktxtAOTAN.Text = rsTmp.Rows(0)("TAN").ToString()
             txtAccountantName.Text = rsTmp.Rows(0)("Assessee_Name").ToString()
-            txtAddress1.Text = rsTmp.Rows(0)("Address1").ToString.ToString()
-            txtAddress2.Text = rsTmp.Rows(0)("Address2").ToString.ToString()
-            txtAddress3.Text = rsTmp.Rows(0)("Address3").ToString.ToString()
-            txtAddress4.Text = rsTmp.Rows(0)("Address4").ToString.ToString()
+            txtAddress1.Text = rsTmp.Rows(0)("Address1").ToString()
+            txtAddress2.Text = rsTmp.Rows(0)("Address2").ToString()
+            txtAddress3.Text = rsTmp.Rows(0)("Address3").ToString()
+            txtAddress4.Text = rsTmp.Rows(0)("Address4").ToString()
             txtCity.Text = rsTmp.Rows(0)("City").ToString
 
             If rsTmp.Rows(0)("State").ToString() <> "" Then

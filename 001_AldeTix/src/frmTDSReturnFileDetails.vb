@@ -187,9 +187,9 @@ L1:
                     ' Every open reuses one Receipt.pdf per machine. It is deleted first because
                     ' OpenOrCreate does not truncate, so a shorter PDF would otherwise keep
                     ' trailing bytes from the previous one.
-                    dirpath = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1\Receipt.pdf"
-                    If Not Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1") Then
-                        Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1")
+                    dirpath = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\Receipt.pdf"
+                    If Not Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1") Then
+                        Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1")
                     End If
                     If System.IO.File.Exists(dirpath) Then
                         My.Computer.FileSystem.DeleteFile(dirpath)
@@ -289,9 +289,9 @@ L1:
                     Dim fs As FileStream = Nothing
                     Dim dirpath As String
                     Upperbound = UBound(strArr)
-                    dirpath = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1\Receipt.pdf"
-                    If Not Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1") Then
-                        Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1")
+                    dirpath = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\Receipt.pdf"
+                    If Not Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1") Then
+                        Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1")
                     End If
                     If System.IO.File.Exists(dirpath) Then
                         My.Computer.FileSystem.DeleteFile(dirpath)

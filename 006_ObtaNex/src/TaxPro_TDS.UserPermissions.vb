@@ -267,9 +267,9 @@ Err_Renamed:
         ProcessPANNew = False
         ' OpenMode.Output truncates any earlier ValidPAN, InValidPAN and InValidPANNAME files in
         ' the per-computer Temp folder.
-        FileOpen(5, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1" & "\ValidPAN.txt", OpenMode.Output)
-        FileOpen(6, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1" & "\InValidPAN.txt", OpenMode.Output)
-        FileOpen(7, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1" & "\InValidPANNAME.txt", OpenMode.Output)
+        FileOpen(5, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1" & "\ValidPAN.txt", OpenMode.Output)
+        FileOpen(6, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1" & "\InValidPAN.txt", OpenMode.Output)
+        FileOpen(7, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1" & "\InValidPANNAME.txt", OpenMode.Output)
 
         Dim objFile As IO.StreamReader
         Dim strPAN As String
@@ -279,7 +279,7 @@ Err_Renamed:
         Dim blnStatus As Boolean
 
 
-        objFile = New IO.StreamReader(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1" & "\PANList.txt")
+        objFile = New IO.StreamReader(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1" & "\PANList.txt")
         strInValidPAN = ""
         strAllCode = ""
 
@@ -630,7 +630,7 @@ Err_Renamed:
                 If sdrOW.Read = True Then
                     ' If the mail manager is already running on this computer, no second instance
                     ' is started.
-                    If Process.GetProcessesByName("ValviMex2016", My.Computer.Name.ToString).Length > 0 Then
+                    If Process.GetProcessesByName("ValviMex2016", My.Computer.Name).Length > 0 Then
                         sdrOW.Close()
                         sqlComm = Nothing
                         Exit Sub

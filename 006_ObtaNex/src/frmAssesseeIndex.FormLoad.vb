@@ -17,7 +17,7 @@ Partial Public Class frmAssesseeIndex
         CheckAndUpdateChromeDriver()
         cboFY.Items.AddRange(strFYList)
 
-        strComputerName = My.Computer.Name.ToString
+        strComputerName = My.Computer.Name
 
         Dim Strsql As String
         Dim fileReader As String
@@ -342,7 +342,7 @@ Partial Public Class frmAssesseeIndex
             ' Single quotes in the computer name are doubled so the name stays one SQL string
             ' literal.
             Strsql = "Select Theme" _
-                 & " From ThemeIndex Where ComputerName ='" & My.Computer.Name.ToString.Replace("'", "''") & "'"
+                 & " From ThemeIndex Where ComputerName ='" & My.Computer.Name.Replace("'", "''") & "'"
 
             Dim dtTheme As DataTable = Connect.GetTable(Strsql)
             If dtTheme.Rows.Count > 0 Then
@@ -468,8 +468,8 @@ Partial Public Class frmAssesseeIndex
 
         ' Only files directly in this machine's Temp folder are deleted. Subfolders and the folder
         ' itself remain.
-        If Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1") = True Then
-            For Each foundFile As String In Directory.GetFiles(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1")
+        If Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1") = True Then
+            For Each foundFile As String In Directory.GetFiles(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1")
                 File.Delete(foundFile)
             Next
         End If

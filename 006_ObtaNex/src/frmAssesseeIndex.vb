@@ -21,7 +21,7 @@ Partial Public Class frmAssesseeIndex
 
         ' Single quotes in the computer name are doubled so the name stays inside the SQL string
         ' literal. The same escaping is used in the insert and the update.
-        strSql = "Select * From ThemeIndex Where ComputerName ='" & Replace(My.Computer.Name.ToString(), "'", "''") & "'"
+        strSql = "Select * From ThemeIndex Where ComputerName ='" & Replace(My.Computer.Name, "'", "''") & "'"
 
         dtData = Connect.GetTable(strSql)
 
@@ -32,9 +32,9 @@ Partial Public Class frmAssesseeIndex
         End If
 
         If blnFlag = True Then
-            strSql = "Insert INTO ThemeIndex (ComputerName,Theme) Values('" & Replace(My.Computer.Name.ToString(), "'", "''") & "', " & intIndex.ToString() & ")"
+            strSql = "Insert INTO ThemeIndex (ComputerName,Theme) Values('" & Replace(My.Computer.Name, "'", "''") & "', " & intIndex.ToString() & ")"
         Else
-            strSql = "Update ThemeIndex Set Theme=" & intIndex.ToString() & " Where ComputerName='" & Replace(My.Computer.Name.ToString(), "'", "''") & "'"
+            strSql = "Update ThemeIndex Set Theme=" & intIndex.ToString() & " Where ComputerName='" & Replace(My.Computer.Name, "'", "''") & "'"
         End If
 
         Connect.RunSql(strSql)

@@ -342,8 +342,8 @@ errHandler:
 
     End Sub
     Private Sub PopulatePANPDF1()
-        If Directory.Exists(Application.StartupPath & "\Temp\" & My.Computer.Name.ToString() & "-1") = False Then
-            Directory.CreateDirectory(Application.StartupPath & "\Temp\" & My.Computer.Name.ToString() & "-1")
+        If Directory.Exists(Application.StartupPath & "\Temp\" & My.Computer.Name & "-1") = False Then
+            Directory.CreateDirectory(Application.StartupPath & "\Temp\" & My.Computer.Name & "-1")
         End If
         ' Source pdf path 
 
@@ -355,7 +355,7 @@ errHandler:
             pdfTemplate = Application.StartupPath & "\Reports\Form49A_NSDL.pdf"
         End If
 
-        Dim newFile As String = Application.StartupPath & "\Temp\" & My.Computer.Name.ToString() & "-1\Form49A_NSDL-1.pdf"
+        Dim newFile As String = Application.StartupPath & "\Temp\" & My.Computer.Name & "-1\Form49A_NSDL-1.pdf"
         If IO.File.Exists(newFile) = True Then
             My.Computer.FileSystem.DeleteFile(newFile)
         End If

@@ -17,7 +17,7 @@ Partial Friend Class frmForm49A
         Dim iCol As Integer
         Dim iStart As Integer
         Dim strString As String
-        If Not System.IO.Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-2") Then System.IO.Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-2")
+        If Not System.IO.Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-2") Then System.IO.Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-2")
 
         Dim strFormPDF As String
         If chkPreprinted.Checked = True Then
@@ -25,7 +25,7 @@ Partial Friend Class frmForm49A
         Else
             strFormPDF = Application.StartupPath & "\Reports\Form49A_NSDL.pdf"
         End If
-        Dim strPDFExtract As String = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1\Form49A_NSDL-2.pdf"
+        Dim strPDFExtract As String = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\Form49A_NSDL-2.pdf"
         ' ExtractAndMergeForm appends this file only if it exists. Deleting it first keeps an
         ' earlier run's page out of the merge when this method fails before writing a new one.
         If File.Exists(strPDFExtract) Then My.Computer.FileSystem.DeleteFile(strPDFExtract)
@@ -578,13 +578,13 @@ L1:
         Dim importedPage As PdfImportedPage = Nothing
         Dim mergeStream As System.IO.FileStream = Nothing
         On Error GoTo L1
-        If Not System.IO.Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1") Then System.IO.Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1")
+        If Not System.IO.Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1") Then System.IO.Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1")
 
         Dim outputPdfName As String = Application.StartupPath & "\Reports\Form49A_NSDL.pdf"
-        newFile = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1\Form49A_NSDL-1.pdf"
-        Dim mergeFile As String = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1\Form49A_NSDL-F.pdf"
+        newFile = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\Form49A_NSDL-1.pdf"
+        Dim mergeFile As String = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\Form49A_NSDL-F.pdf"
 
-        formPDF = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1\Form49A_NSDL-1.pdf"
+        formPDF = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\Form49A_NSDL-1.pdf"
         ' A missing part 1 raises an error here. The message is shown and Resume L2 leaves before
         ' the merged file is created.
         reader = New PdfReader(formPDF)
@@ -604,7 +604,7 @@ L1:
 
         ' Only part 2 is appended, located by the Form49A_NSDL-N naming used here.
         For pdfNumber = 2 To 2
-            formPDF = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1\Form49A_NSDL-" & pdfNumber.ToString & ".pdf"
+            formPDF = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\Form49A_NSDL-" & pdfNumber.ToString & ".pdf"
             If File.Exists(formPDF) = True Then
                 reader = New PdfReader(formPDF)
                 totPages = reader.NumberOfPages
@@ -621,7 +621,7 @@ L1:
         ' Both parts are removed after merging, so the next run starts without them. The merged
         ' file stays until the next run replaces it through FileMode.Create.
         For pdfNumber = 1 To 2
-            formPDF = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1\Form49A_NSDL-" & pdfNumber.ToString & ".pdf"
+            formPDF = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\Form49A_NSDL-" & pdfNumber.ToString & ".pdf"
             If File.Exists(formPDF) = True Then
                 My.Computer.FileSystem.DeleteFile(formPDF)
             End If

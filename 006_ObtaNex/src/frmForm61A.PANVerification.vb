@@ -138,7 +138,7 @@ Partial Public Class frmForm61A
 
             ' The folder name includes the computer name, so each workstation running from the
             ' same startup path gets its own temp files.
-            If System.IO.Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1") = False Then System.IO.Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1")
+            If System.IO.Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1") = False Then System.IO.Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1")
 
             Dim strPan As String, stName As String, strTempPan As String, bln8BPan As Boolean
             ' The table name is built from the financial year label. For example, "2024-25" gives
@@ -160,7 +160,7 @@ Partial Public Class frmForm61A
 
             ' Results from an earlier run are deleted first. Otherwise the file checks below could
             ' read old ValidPAN or InValidPAN files after this submission.
-            For Each foundFile As String In My.Computer.FileSystem.GetFiles(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1")
+            For Each foundFile As String In My.Computer.FileSystem.GetFiles(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1")
                 My.Computer.FileSystem.DeleteFile(foundFile)
             Next
 
@@ -174,7 +174,7 @@ Partial Public Class frmForm61A
                 dR = Connect.GetReader(strTraces)
                 ' Output mode truncates the file. Each line is written as the PAN, a "-", then the
                 ' name.
-                FileOpen(3, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1\PANList.txt", OpenMode.Output)
+                FileOpen(3, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\PANList.txt", OpenMode.Output)
                 While dR.Read
                     strPan = Trim(IIf(IsDBNull(dR("TPPAN")) = True, "", dR("TPPAN")))
                     stName = Trim(IIf(IsDBNull(dR("TPName")) = True, "", dR("TPName")))
@@ -203,7 +203,7 @@ Partial Public Class frmForm61A
                 dRS = Connect.GetReaderMysql(strTraces)
 
                 'For Traces
-                FileOpen(3, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1\PANList.txt", OpenMode.Output)
+                FileOpen(3, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\PANList.txt", OpenMode.Output)
                 While dRS.Read
                     strPan = Trim(IIf(IsDBNull(dRS("TPPAN")) = True, "", dRS("TPPAN")))
                     stName = Trim(IIf(IsDBNull(dRS("TPName")) = True, "", dRS("TPName")))
@@ -233,7 +233,7 @@ Partial Public Class frmForm61A
 
                 strPan = "" : Dim strTxtFile, strDiffName As String
                 'OpenTextFile
-                If Dir(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1\ValidPAN.txt", FileAttribute.Directory) <> "" Then
+                If Dir(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\ValidPAN.txt", FileAttribute.Directory) <> "" Then
                     Dim dt As New DataTable
 
                     strTraces = "Select ID,AssesseeNo, FormNo,PAN,DeducteeName,PANVerified From TDS_DeducteeDetails Where AssesseeNo = " & lblAssesseeNo.Text & " And FormNo='61A' "
@@ -241,7 +241,7 @@ Partial Public Class frmForm61A
 
                     Dim dRow As DataRow, mfile As Object
                     'OpenTextFile
-                    mfile = objFSO.OpenTextFile(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1\ValidPAN.txt", 1, 0)
+                    mfile = objFSO.OpenTextFile(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\ValidPAN.txt", 1, 0)
 
                     Do While Not mfile.AtEndOfStream
                         strTxtFile = mfile.ReadLine
@@ -279,7 +279,7 @@ Partial Public Class frmForm61A
                     dt.Dispose()
                 End If
 
-                If Dir(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1\InValidPANNAME.txt", FileAttribute.Directory) <> "" Then
+                If Dir(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\InValidPANNAME.txt", FileAttribute.Directory) <> "" Then
                     Dim dt1 As New DataTable
 
                     strTraces = "Select ID,AssesseeNo, FormNo,PAN,DeducteeName,PANVerified From TDS_DeducteeDetails Where AssesseeNo = " & lblAssesseeNo.Text & " And FormNo='61A' "
@@ -288,7 +288,7 @@ Partial Public Class frmForm61A
 
                     Dim dRow As DataRow, mfile As Object
                     'OpenTextFile
-                    mfile = objFSO.OpenTextFile(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1\InValidPANNAME.txt", 1, 0)
+                    mfile = objFSO.OpenTextFile(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\InValidPANNAME.txt", 1, 0)
 
                     Do While Not mfile.AtEndOfStream
                         strTxtFile = mfile.ReadLine
@@ -325,8 +325,8 @@ Partial Public Class frmForm61A
 
 
                 Dim objReadFile
-                If Dir(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1\InValidPAN.txt", FileAttribute.Directory) <> "" Then
-                    objReadFile = objFSO.OpenTextFile(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1\InValidPAN.txt", 1, 0)
+                If Dir(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\InValidPAN.txt", FileAttribute.Directory) <> "" Then
+                    objReadFile = objFSO.OpenTextFile(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\InValidPAN.txt", 1, 0)
                     Do While Not objReadFile.AtEndOfStream
                         Dim strLine As String = objReadFile.ReadLine
                         ' Lines from InValidPAN.txt are appended as they are, with no "^" added.

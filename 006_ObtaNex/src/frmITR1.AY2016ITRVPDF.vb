@@ -14,14 +14,14 @@ Partial Public Class frmITR1
 
         ' The folder name includes the computer name, so each workstation running from the same
         ' startup folder gets its own output file.
-        If Not System.IO.Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString()) Then
-            System.IO.Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString())
+        If Not System.IO.Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName) Then
+            System.IO.Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName)
         End If
 
         'Source pdf path
         Dim yourPDF As String = Application.StartupPath & "\ITR\itrv_2016.pdf"
         'Output pdf path
-        Dim newFile As String = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString() & "\itrvF.pdf"
+        Dim newFile As String = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "\itrvF.pdf"
 
 
         ' The old output is deleted before it is rewritten. If it is still open in a viewer, the

@@ -12,11 +12,11 @@ Partial Public Class frmITR1
     Private Sub PopulateITRAY2016Page2()
         ' Output goes under a folder named after this computer, so each machine writes its own
         ' copy.
-        If Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString()) = False Then
-            Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString())
+        If Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName) = False Then
+            Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName)
         End If
         Dim SourceFile As String = Application.StartupPath & "\ITR\ITR1_2016.pdf"
-        Dim DestinationFile As String = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString() & "\ITR1_2016-2.pdf"
+        Dim DestinationFile As String = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "\ITR1_2016-2.pdf"
         Dim reader As New iTextSharp.text.pdf.PdfReader(SourceFile)
         Dim size As iTextSharp.text.Rectangle
         size = reader.GetPageSizeWithRotation(1)

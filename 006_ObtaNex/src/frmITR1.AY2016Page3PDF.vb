@@ -13,11 +13,11 @@ Partial Public Class frmITR1
     Private Sub PopulateITRAY2016Page3()
         ' Each computer writes into its own folder under Temp. The folder must exist before the
         ' FileStream opens.
-        If Not Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString) Then
-            Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString)
+        If Not Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName) Then
+            Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName)
         End If
         Dim PdfTemplate As String = Application.StartupPath & "\ITR\ITR1_2016.pdf"
-        Dim NewPdfFile As String = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "\ITR1_2016-3.pdf"
+        Dim NewPdfFile As String = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "\ITR1_2016-3.pdf"
         Dim Reader = New PdfReader(PdfTemplate)
         ' The new page takes its size and rotation from template page 1, although page 3 is the
         ' one copied.

@@ -39,14 +39,14 @@ Partial Public Class frmITR1
 
         ' Each computer writes into its own Temp subfolder named after the machine, so pages made
         ' on different machines under one install folder stay apart.
-        If Not Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString) Then
-            Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString)
+        If Not Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName) Then
+            Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName)
         End If
 
         Dim Sourcefile As String = Application.StartupPath & "\ITR\ITR1_2016.pdf"
         ' The "-6" suffix makes this the sixth piece, which ExtractAndMergeFormAY2016 appends and
         ' then deletes.
-        Dim Outputfile As String = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "\ITR1_2016-6.pdf"
+        Dim Outputfile As String = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "\ITR1_2016-6.pdf"
 
         Dim reader As New iTextSharp.text.pdf.PdfReader(Sourcefile)
         On Error GoTo L1
@@ -203,15 +203,15 @@ L1:
         Dim Outputfile As String
 
         On Error GoTo L1
-        If Not Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString) Then
-            Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString)
+        If Not Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName) Then
+            Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName)
         End If
 
         Source = Application.StartupPath & "\ITR\ITR1_2015.pdf"
-        Extracted = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "\ITR1_2015-1.pdf"
-        Outputfile = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "\ITR1_2015-F.pdf"
+        Extracted = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "\ITR1_2015-1.pdf"
+        Outputfile = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "\ITR1_2015-F.pdf"
 
-        detailsFileName = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "\ITR1_2015-1.pdf"
+        detailsFileName = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "\ITR1_2015-1.pdf"
 
         ' Piece 1 must exist. If it is missing, the error goes to L1, a message is shown and
         ' nothing is merged or deleted.
@@ -240,7 +240,7 @@ L1:
         ' Pieces 2 to 5 are optional and skipped when absent. The ones present are appended after
         ' piece 1 in number order.
         For k = 2 To 5
-            detailsFileName = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "\ITR1_2015-" & k.ToString & ".pdf"
+            detailsFileName = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "\ITR1_2015-" & k.ToString & ".pdf"
             If File.Exists(detailsFileName) Then
 
                 reader = New iTextSharp.text.pdf.PdfReader(detailsFileName)
@@ -267,7 +267,7 @@ L1:
             ' This runs only after the merged file is closed. The output's "-F" suffix lies
             ' outside 1 to 5, so only the pieces are removed. If an earlier step fails, the pieces
             ' stay on disk.
-            detailsFileName = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "\ITR1_2015-" & k.ToString & ".pdf"
+            detailsFileName = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "\ITR1_2015-" & k.ToString & ".pdf"
             If File.Exists(detailsFileName) Then
                 My.Computer.FileSystem.DeleteFile(detailsFileName)
             End If
@@ -305,15 +305,15 @@ L1:
         Dim Outputfile As String
 
         On Error GoTo L1
-        If Not Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString) Then
-            Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString)
+        If Not Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName) Then
+            Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName)
         End If
 
         Source = Application.StartupPath & "\ITR\ITR1_2016.pdf"
-        Extracted = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "\ITR1_2016-1.pdf"
-        Outputfile = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "\ITR1_2016-F.pdf"
+        Extracted = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "\ITR1_2016-1.pdf"
+        Outputfile = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "\ITR1_2016-F.pdf"
 
-        detailsFileName = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "\ITR1_2016-1.pdf"
+        detailsFileName = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "\ITR1_2016-1.pdf"
 
         reader = New iTextSharp.text.pdf.PdfReader(detailsFileName)
         pageCount = reader.NumberOfPages
@@ -339,7 +339,7 @@ L1:
 
         ' Pieces 2 to 6 are optional. Piece 6 is the file written by PopulateITRAY2016Page6.
         For k = 2 To 6
-            detailsFileName = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "\ITR1_2016-" & k.ToString & ".pdf"
+            detailsFileName = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "\ITR1_2016-" & k.ToString & ".pdf"
             If File.Exists(detailsFileName) Then
 
                 reader = New iTextSharp.text.pdf.PdfReader(detailsFileName)
@@ -365,7 +365,7 @@ L1:
         For k = 1 To 6
             ' This is the same cleanup as the 2015 merge, run over pieces 1 to 6; the "-F" output
             ' is kept.
-            detailsFileName = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "\ITR1_2016-" & k.ToString & ".pdf"
+            detailsFileName = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "\ITR1_2016-" & k.ToString & ".pdf"
             If File.Exists(detailsFileName) Then
                 My.Computer.FileSystem.DeleteFile(detailsFileName)
             End If
@@ -407,7 +407,7 @@ L1:
         Else
             PopulateITRV()
         End If
-        Dim ITRV As String = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "\itrvF.pdf"
+        Dim ITRV As String = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "\itrvF.pdf"
         Shell("explorer " & ITRV, vbMaximizedFocus)
     End Sub
 

@@ -16,8 +16,8 @@ Partial Public Class frmITR1
         ' Output goes under a folder named after the computer so that machines running from one
         ' shared install folder each write their own file. CreateDirectory also creates the Temp
         ' folder itself if that is missing.
-        If Not System.IO.Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString) Then
-            System.IO.Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString)
+        If Not System.IO.Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName) Then
+            System.IO.Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName)
         End If
 
         Dim Pdffilename As String
@@ -25,7 +25,7 @@ Partial Public Class frmITR1
         ' The blank form is read from the ITR folder beside the executable; building the reader
         ' fails when that file is not there.
         Pdffilename = Application.StartupPath & "\ITR\itrv_2015.pdf"
-        newFile = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString() & "\itrvF.pdf"
+        newFile = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "\itrvF.pdf"
 
 
         ' Holds the text of whichever field is being drawn. Doubles from Val are converted to text

@@ -23,12 +23,12 @@ Partial Public Class frmITR1
         ' The folder is named after the computer, so each machine that runs from the same startup
         ' folder writes its own copy of the output file. CreateDirectory also creates the Temp
         ' folder when it is missing.
-        If Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString) = False Then
-            Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString)
+        If Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName) = False Then
+            Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName)
         End If
         f1 = Application.StartupPath & "\ITR\ITR1_2015.pdf"
         ' FileMode.Create below replaces any earlier output at this path on every run.
-        f2 = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "\" & "ITR1_2015-1.pdf"
+        f2 = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "\" & "ITR1_2015-1.pdf"
         Dim reader As New PdfReader(f1)
         ' The output page takes the template's page 1 size with its rotation applied, so the
         ' copied page and the drawn coordinates share one page box.

@@ -6,8 +6,8 @@ Partial Public Class frmITR1
     Private Sub PopulateITRPage2()
         ' Output goes under a folder named after this computer. It has to exist before the
         ' FileStream opens, because FileStream does not create missing folders.
-        If IO.Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString) = False Then
-            IO.Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString)
+        If IO.Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName) = False Then
+            IO.Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName)
         End If
         Dim strOldFile As String
         Dim strNewFile As String
@@ -23,7 +23,7 @@ Partial Public Class frmITR1
         Dim sFData As String
         Dim Bank_Page As iTextSharp.text.pdf.PdfImportedPage
         strOldFile = Application.StartupPath & "\ITR" & "\ITR1_2015.pdf"
-        strNewFile = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "\ITR1_2015-2.pdf"
+        strNewFile = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "\ITR1_2015-2.pdf"
         Bank_Ref = New iTextSharp.text.pdf.PdfReader(strOldFile)
         ' The output page takes the size and rotation of template page 1, while page 2 is the one
         ' stamped onto it. Both pages need the same size for the coordinates below to fit.

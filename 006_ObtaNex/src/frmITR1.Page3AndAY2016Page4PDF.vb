@@ -13,12 +13,12 @@ Partial Public Class frmITR1
 
         ' Output goes to a folder named after this computer. Several machines running from one
         ' StartupPath then write to separate folders.
-        If Directory.Exists(Application.StartupPath & "\Temp\" + SystemInformation.ComputerName.ToString) = False Then
-            Directory.CreateDirectory(Application.StartupPath & "\Temp\" + SystemInformation.ComputerName.ToString)
+        If Directory.Exists(Application.StartupPath & "\Temp\" + SystemInformation.ComputerName) = False Then
+            Directory.CreateDirectory(Application.StartupPath & "\Temp\" + SystemInformation.ComputerName)
         End If
 
         xpdfsource = Application.StartupPath & "\ITR\ITR1_2015.pdf"
-        xpdfdestination = Application.StartupPath & "\Temp\" + SystemInformation.ComputerName.ToString + "\ITR1_2015-3.pdf"
+        xpdfdestination = Application.StartupPath & "\Temp\" + SystemInformation.ComputerName + "\ITR1_2015-3.pdf"
 
         Dim xitrrdr As New PdfReader(xpdfsource)
         ' The output page takes the size of template page 1. The imported page is then laid at the
@@ -565,12 +565,12 @@ Partial Public Class frmITR1
         Dim xpdfsource As String
         Dim xpdfdestination As String
 
-        If Directory.Exists(Application.StartupPath & "\Temp\" + SystemInformation.ComputerName.ToString) = False Then
-            Directory.CreateDirectory(Application.StartupPath & "\Temp\" + SystemInformation.ComputerName.ToString)
+        If Directory.Exists(Application.StartupPath & "\Temp\" + SystemInformation.ComputerName) = False Then
+            Directory.CreateDirectory(Application.StartupPath & "\Temp\" + SystemInformation.ComputerName)
         End If
 
         xpdfsource = Application.StartupPath & "\ITR\ITR1_2016.pdf"
-        xpdfdestination = Application.StartupPath & "\Temp\" + SystemInformation.ComputerName.ToString + "\ITR1_2016-4.pdf"
+        xpdfdestination = Application.StartupPath & "\Temp\" + SystemInformation.ComputerName + "\ITR1_2016-4.pdf"
 
         Dim xitrrdr As New PdfReader(xpdfsource)
         Dim xitrpgsize As Rectangle = xitrrdr.GetPageSizeWithRotation(1)

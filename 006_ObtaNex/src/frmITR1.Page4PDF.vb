@@ -16,8 +16,8 @@ Partial Public Class frmITR1
     ''' </summary>
     Private Sub PopulateITRPage4()
         ' FileStream below fails if this folder is missing, so it is created first.
-        If Not System.IO.Directory.Exists(Application.StartupPath + "\Temp\" + SystemInformation.ComputerName.ToString) Then
-            System.IO.Directory.CreateDirectory(Application.StartupPath + "\Temp\" + SystemInformation.ComputerName.ToString)
+        If Not System.IO.Directory.Exists(Application.StartupPath + "\Temp\" + SystemInformation.ComputerName) Then
+            System.IO.Directory.CreateDirectory(Application.StartupPath + "\Temp\" + SystemInformation.ComputerName)
         End If
 
         Dim FormNo As Integer
@@ -31,7 +31,7 @@ Partial Public Class frmITR1
 
         appPath = Application.StartupPath
         inputPDF = appPath + "\ITR\" + "ITR1_2015.pdf"
-        outputPDF = appPath + "\Temp\" + SystemInformation.ComputerName.ToString + "\ITR1_2015-4.pdf"
+        outputPDF = appPath + "\Temp\" + SystemInformation.ComputerName + "\ITR1_2015-4.pdf"
 
         Dim rect As iTextSharp.text.Rectangle
         reader = New PdfReader(inputPDF)

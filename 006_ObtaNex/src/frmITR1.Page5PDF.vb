@@ -12,15 +12,15 @@ Partial Public Class frmITR1
 		Dim objPdfDocument As Document
 		Dim objPdfCopy As PdfWriter
 
-		If Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString) = False Then
-			Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString)
+		If Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName) = False Then
+			Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName)
 		End If
 
 		Dim sPDFfiles As String
 		Dim sTargetPDfFile As String
 
 		sPDFfiles = Application.StartupPath & "\ITR\ITR1_2015.pdf"
-		sTargetPDfFile = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "\ITR1_2015-5.pdf"
+		sTargetPDfFile = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "\ITR1_2015-5.pdf"
 
 		objPdfReader = New PdfReader(sPDFfiles)
 
@@ -429,13 +429,13 @@ Partial Public Class frmITR1
 		Dim objPdfReader As PdfReader
 		Dim objPdfDocument As Document
 		Dim objPdfCopy As PdfWriter
-		If Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString) = False Then
-			Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString)
+		If Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName) = False Then
+			Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName)
 		End If
 		Dim sPDFfiles As String
 		Dim sTargetPDfFile As String
 		sPDFfiles = Application.StartupPath & "\ITR\ITR1_2016.pdf"
-		sTargetPDfFile = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "\ITR1_2016-5.pdf"
+		sTargetPDfFile = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "\ITR1_2016-5.pdf"
 		objPdfReader = New PdfReader(sPDFfiles)
 		Dim psize As Rectangle = objPdfReader.GetPageSizeWithRotation(1)
 		objPdfDocument = New Document(psize)

@@ -124,7 +124,7 @@ Partial Public Class frmITR1
 PreviewFailed:
         MsgBox("Error at frmITR1 : btnPreview_Click " & vbCrLf & Err.Description, MsgBoxStyle.Information)
         For k As Short = 1 To 6
-            Dim strPage As String = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "\ITR1_" & IIf(Me.lblAY.Text = "2015-2016", "2015-", "2016-") & k.ToString & ".pdf"
+            Dim strPage As String = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "\ITR1_" & IIf(Me.lblAY.Text = "2015-2016", "2015-", "2016-") & k.ToString & ".pdf"
             If File.Exists(strPage) Then My.Computer.FileSystem.DeleteFile(strPage)
         Next
     End Sub
@@ -137,11 +137,11 @@ PreviewFailed:
         Dim source As String, Nsource As String
         ' The output goes to a folder per machine name, so machines sharing the install write to
         ' separate folders.
-        If System.IO.Directory.Exists(Application.StartupPath & "\Temp\" & My.Computer.Name.ToString) = False Then
-            System.IO.Directory.CreateDirectory(Application.StartupPath & "\Temp\" & My.Computer.Name.ToString)
+        If System.IO.Directory.Exists(Application.StartupPath & "\Temp\" & My.Computer.Name) = False Then
+            System.IO.Directory.CreateDirectory(Application.StartupPath & "\Temp\" & My.Computer.Name)
         End If
         source = Application.StartupPath & "\ITR\" & "ITR1_2016.pdf"
-        Nsource = Application.StartupPath & "\Temp\" & My.Computer.Name.ToString & "\ITR1_2016-1.pdf"
+        Nsource = Application.StartupPath & "\Temp\" & My.Computer.Name & "\ITR1_2016-1.pdf"
         ' Any earlier output for this page is removed before writing.
         If File.Exists(Nsource) Then
             My.Computer.FileSystem.DeleteFile(Nsource)

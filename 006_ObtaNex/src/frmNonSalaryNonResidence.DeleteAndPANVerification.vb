@@ -262,8 +262,8 @@ L1:
 
         If MsgBox(strMsg, MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
 
-            If Not Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1") Then
-                Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1")
+            If Not Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1") Then
+                Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1")
             End If
             If blnIsMySql = False Then
                 strTranTableName = "[TDS_NonResidentTDSTransaction_" & lblFY.Text & "]"
@@ -283,7 +283,7 @@ L1:
             End If
 
             fsoRead = CreateObject("Scripting.FileSystemObject")
-            For Each foundFile As String In My.Computer.FileSystem.GetFiles(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1")
+            For Each foundFile As String In My.Computer.FileSystem.GetFiles(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1")
                 My.Computer.FileSystem.DeleteFile(foundFile)
             Next foundFile
 
@@ -294,7 +294,7 @@ L1:
             If blnIsMySql = False Then
                 Dim cn As SqlDataReader = GetReader(strSql)
 
-                FileOpen(3, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1\PANList.txt", OpenMode.Output)
+                FileOpen(3, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\PANList.txt", OpenMode.Output)
                 While cn.Read
                     strPAN = Trim(IIf(IsDBNull(cn("PAN")) = True, "", cn("PAN")))
                     strName = Trim(IIf(IsDBNull(cn("DeducteeName")) = True, "", cn("DeducteeName")))
@@ -315,7 +315,7 @@ GetNext:
                 cn.Close()
             Else
                 Dim da As MySqlDataReader = GetReaderMysql(strSql)
-                FileOpen(3, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1\PANList.txt", OpenMode.Output)
+                FileOpen(3, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\PANList.txt", OpenMode.Output)
                 While da.Read
                     strPAN = Trim(IIf(IsDBNull(da("PAN")) = True, "", da("PAN")))
                     strName = Trim(IIf(IsDBNull(da("DeducteeName")) = True, "", da("DeducteeName")))
@@ -344,13 +344,13 @@ GetNextPAN:
             If ProcessPANNew(False) Then
                 Me.lblStatus.Text = "PAN File : Response Received"
                 strPAN = ""
-                If Dir(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1\ValidPAN.txt", FileAttribute.Directory) <> "" Then
+                If Dir(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\ValidPAN.txt", FileAttribute.Directory) <> "" Then
                     rsCheck = New DataTable
 
                     strSql = "Select ID,AssesseeNo, FormNo,PAN,DeducteeName,PANVerified From TDS_DeducteeDetails Where AssesseeNo = " & lblAssesseeNo.Text & " And FormNo='27Q' "
                     Call CheckDatabaseConnection()
                     rsCheck = GetTable(strSql)
-                    readFile = fsoRead.OpenTextFile(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1\ValidPAN.txt", 1, 0)
+                    readFile = fsoRead.OpenTextFile(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\ValidPAN.txt", 1, 0)
                     While (Not readFile.AtEndOfStream)
 
                         strLineIn = readFile.ReadLine
@@ -377,8 +377,8 @@ GetNextPAN:
                     UpdateDataSet(strSql, rsCheck)
                 End If
 
-                If Dir(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1\InValidPAN.txt", FileAttribute.Directory) <> "" Then
-                    readFile = fsoRead.OpenTextFile(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1\InValidPAN.txt", 1, 0)
+                If Dir(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\InValidPAN.txt", FileAttribute.Directory) <> "" Then
+                    readFile = fsoRead.OpenTextFile(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\InValidPAN.txt", 1, 0)
                     While (Not readFile.AtEndOfStream)
                         strInvalidPANList = strInvalidPANList & readFile.ReadLine
                         Application.DoEvents()

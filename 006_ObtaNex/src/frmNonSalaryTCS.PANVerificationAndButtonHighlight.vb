@@ -30,8 +30,8 @@ Partial Public Class frmNonSalaryTCS
 
         If (MsgBox(strReply, MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes) Then
 
-            If Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString() & "-1") = False Then
-                Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString() & "-1")
+            If Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1") = False Then
+                Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1")
             End If
 
             Dim strPAN As String
@@ -58,7 +58,7 @@ Partial Public Class frmNonSalaryTCS
 
             f1 = CreateObject("Scripting.FileSystemObject")
 
-            For Each foundFile As String In My.Computer.FileSystem.GetFiles(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString() & "-1")
+            For Each foundFile As String In My.Computer.FileSystem.GetFiles(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1")
                 My.Computer.FileSystem.DeleteFile(foundFile)
             Next
 
@@ -69,7 +69,7 @@ Partial Public Class frmNonSalaryTCS
             If blnIsMySql = False Then
                 dr = GetReader(strQuery)
 
-                FileOpen(3, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString() & "-1\PANList.txt", OpenMode.Output)
+                FileOpen(3, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\PANList.txt", OpenMode.Output)
 
                 Do While dr.Read = True
                     PAN = Trim(IIf(IsDBNull(dr("PAN")) = True, "", dr("PAN")))
@@ -91,7 +91,7 @@ Partial Public Class frmNonSalaryTCS
             Else
                 drMysql = GetReaderMysql(strQuery)
 
-                FileOpen(3, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString() & "-1\PANList.txt", OpenMode.Output)
+                FileOpen(3, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\PANList.txt", OpenMode.Output)
 
                 Do While drMysql.Read = True
                     PAN = Trim(IIf(IsDBNull(drMysql("PAN")) = True, "", drMysql("PAN")))
@@ -121,7 +121,7 @@ Partial Public Class frmNonSalaryTCS
                 lblStatus.Text = "PAN File : Response Received"
                 strPAN = ""
 
-                If Dir(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString() & "-1\ValidPAN.txt", FileAttribute.Directory) <> Nothing Then
+                If Dir(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\ValidPAN.txt", FileAttribute.Directory) <> Nothing Then
                     Dim dtDeducteeDetails As New DataTable
                     strDeducteeDetailsTableName = "TDS_DeducteeDetails"
                     strQuery = "Select ID,AssesseeNo, FormNo,PAN,DeducteeName,PANVerified From " & strDeducteeDetailsTableName & " Where AssesseeNo = " & lblAssesseeNo.Text & " And FormNo='27EQ' "
@@ -130,7 +130,7 @@ Partial Public Class frmNonSalaryTCS
                     dtDeducteeDetails = GetTable(strQuery)
 
                     Dim drPAN As DataRow
-                    PANList = f1.OpenTextFile(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString() & "-1\ValidPAN.txt", 1, 0)
+                    PANList = f1.OpenTextFile(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\ValidPAN.txt", 1, 0)
                     Do While Not PANList.AtEndOfStream
                         strRecord = PANList.ReadLine
                         strPAN = strRecord
@@ -159,8 +159,8 @@ Partial Public Class frmNonSalaryTCS
                     UpdateDataSet(strQuery, dtDeducteeDetails)
                 End If
 
-                If Dir(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString() & "-1\InValidPAN.txt", FileAttribute.Directory) <> Nothing Then
-                    dsPAN = f1.OpenTextFile(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString() & "-1\InValidPAN.txt", 1, 0)
+                If Dir(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\InValidPAN.txt", FileAttribute.Directory) <> Nothing Then
+                    dsPAN = f1.OpenTextFile(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\InValidPAN.txt", 1, 0)
                     Do While Not dsPAN.AtEndOfStream
                         strInvalidPANList = strInvalidPANList + dsPAN.ReadLine
                         Application.DoEvents()

@@ -61,8 +61,8 @@ Partial Public Class frmNonSalaryTDS
 
             ' The working folder is named after the computer. Each machine then uses its own
             ' PANList and result files under the shared startup path.
-            If Not System.IO.Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString() & "-1") Then
-                System.IO.Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString() & "-1")
+            If Not System.IO.Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1") Then
+                System.IO.Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1")
             End If
             Dim ObjFSO, ts, ds As Object
             Dim strTransaction, strInclude As String
@@ -94,7 +94,7 @@ Partial Public Class frmNonSalaryTDS
 
             ' The per-computer temp folder is emptied first. Otherwise ValidPAN.txt or
             ' InValidPAN.txt left over from an earlier run could be read as this run's response.
-            For Each FileName As String In My.Computer.FileSystem.GetFiles(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString() & "-1")
+            For Each FileName As String In My.Computer.FileSystem.GetFiles(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1")
                 My.Computer.FileSystem.DeleteFile(FileName)
             Next
 
@@ -108,7 +108,7 @@ Partial Public Class frmNonSalaryTDS
                 rsTransaction = Connect.GetReader(strTransaction)
                 ' File number 3 is opened for output, which truncates PANList.txt. It is closed
                 ' after the read loop for either database.
-                FileOpen(3, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString() & "-1\" & "PANList.txt", OpenMode.Output)
+                FileOpen(3, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\" & "PANList.txt", OpenMode.Output)
                 While rsTransaction.Read
                     strPAN = Trim(IIf(IsDBNull(rsTransaction("PAN")) = True, "", rsTransaction("PAN")))
                     strDeducteeName = Trim(IIf(IsDBNull(rsTransaction("DeducteeName")) = True, "", rsTransaction("DeducteeName")))
@@ -141,7 +141,7 @@ Partial Public Class frmNonSalaryTDS
                 rsTransaction.Close()
             Else
                 mySqlReader = Connect.GetReaderMysql(strTransaction)
-                FileOpen(3, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString() & "-1\" & "PANList.txt", OpenMode.Output)
+                FileOpen(3, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\" & "PANList.txt", OpenMode.Output)
                 While mySqlReader.Read
                     strPAN = Trim(IIf(IsDBNull(mySqlReader("PAN")) = True, "", mySqlReader("PAN")))
                     strDeducteeName = Trim(IIf(IsDBNull(mySqlReader("DeducteeName")) = True, "", mySqlReader("DeducteeName")))
@@ -178,7 +178,7 @@ Partial Public Class frmNonSalaryTDS
                 Dim dr As DataRow
                 ' Dir with the Directory attribute also matches ordinary files, so this only tests
                 ' that ValidPAN.txt exists.
-                If Dir(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString() & "-1\" & "ValidPAN.txt", FileAttribute.Directory) <> "" Then
+                If Dir(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\" & "ValidPAN.txt", FileAttribute.Directory) <> "" Then
                     dt = New DataTable
 
                     strTransaction = "Select ID,AssesseeNo, FormNo,PAN,DeducteeName,PANVerified From TDS_DeducteeDetails Where AssesseeNo = " & lblAssesseeNo.Text & " And FormNo='26Q' "
@@ -186,7 +186,7 @@ Partial Public Class frmNonSalaryTDS
                     DataGateway.CheckDatabaseConnection()
                     dt = Connect.GetTable(strTransaction)
 
-                    ts = ObjFSO.OpenTextFile(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString() & "-1\" & "ValidPAN.txt", 1, 0)
+                    ts = ObjFSO.OpenTextFile(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\" & "ValidPAN.txt", 1, 0)
 
                     While Not ts.AtEndOfStream
                         Dim str As String = ts.ReadLine
@@ -228,8 +228,8 @@ Partial Public Class frmNonSalaryTDS
                     Connect.UpdateDataSet(strTransaction, dt)
                 End If
 
-                If Dir(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString() & "-1\" & "InValidPAN.txt", FileAttribute.Directory) <> "" Then
-                    ds = ObjFSO.OpenTextFile(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString() & "-1\" & "InValidPAN.txt", 1, 0)
+                If Dir(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\" & "InValidPAN.txt", FileAttribute.Directory) <> "" Then
+                    ds = ObjFSO.OpenTextFile(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1\" & "InValidPAN.txt", 1, 0)
 
                     While Not ds.AtEndOfStream
                         ' Each line is appended exactly as read. The entries must therefore

@@ -17,10 +17,10 @@ Partial Public Class frmPANCorrectionForm
         ' PARAMETERS: None
         ' RETURNS: None
         '****************************************************************
-        If Not Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1") Then
+        If Not Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1") Then
             ' The output folder name includes the computer name, so each machine running from the
             ' same startup path writes its own file.
-            Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1")
+            Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1")
         End If
 
         Dim strPDFPath As String
@@ -36,7 +36,7 @@ Partial Public Class frmPANCorrectionForm
         Dim intLeft As Integer
         Dim i As Integer
         strPDFPath = Application.StartupPath & "\Reports\" & "PAN CR.pdf"
-        Dim OutputPathCR As String = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1" & "\PAN CRF.pdf"
+        Dim OutputPathCR As String = Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1" & "\PAN CRF.pdf"
         ' Any previous output is removed first. This runs before On Error Resume Next, so a
         ' failure here raises to the caller.
         If File.Exists(OutputPathCR) Then

@@ -284,8 +284,8 @@ EventErrHand:
 
             ' The working folder is keyed by the machine name with a "-1" suffix. PANList.txt,
             ' ValidPAN.txt and InValidPAN.txt are all read and written there.
-            If Not Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1") Then
-                Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1")
+            If Not Directory.Exists(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1") Then
+                Directory.CreateDirectory(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1")
             End If
 
             Dim strSQL, strSQLArr, strPAN, strPanOld, strDName As String
@@ -322,7 +322,7 @@ EventErrHand:
 
             ' Files from an earlier run are removed first. Otherwise a stale ValidPAN.txt or
             ' InValidPAN.txt would be read as this run's response.
-            For Each sFile As String In My.Computer.FileSystem.GetFiles(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1")
+            For Each sFile As String In My.Computer.FileSystem.GetFiles(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1")
                 My.Computer.FileSystem.DeleteFile(sFile)
             Next
 
@@ -336,7 +336,7 @@ EventErrHand:
                 ADOrsArr = GetReader(strSQLArr)
                 rdrPAN = ADOrsArr
 
-                FileOpen(3, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1" & "\PANList.txt", OpenMode.Output)
+                FileOpen(3, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1" & "\PANList.txt", OpenMode.Output)
 
                 Do While ADOrsArr.Read
 
@@ -369,7 +369,7 @@ EventErrHand:
                 Dim blnPANDeducteeMasterAdd As Boolean
                 ADOrsArr = GetReaderMysql(strSQLArr)
                 rdrPAN = ADOrsArr
-                FileOpen(3, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1" & "\PANList.txt", OpenMode.Output)
+                FileOpen(3, Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1" & "\PANList.txt", OpenMode.Output)
                 Do While ADOrsArr.Read
 
                     strPAN = Trim(IIf(IsDBNull(ADOrsArr("PAN")) = True, "", ADOrsArr("PAN")))
@@ -403,7 +403,7 @@ EventErrHand:
                 strPAN = ""
                 ' Dir with the Directory attribute still matches ordinary files. A non-empty
                 ' result means the response file exists.
-                If Dir(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1" & "\ValidPAN.txt", FileAttribute.Directory) <> "" Then
+                If Dir(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1" & "\ValidPAN.txt", FileAttribute.Directory) <> "" Then
                     Dim dtTable As New DataTable
                     Dim ADORs As DataRow
                     Dim strDeducteeName As String
@@ -414,7 +414,7 @@ EventErrHand:
                     Call CheckDatabaseConnection()
                     dtTable = GetTable(strSQLArr)
 
-                    StreamPAN = oFs.OpenTextFile(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1" & "\ValidPAN.txt", 1, 0)
+                    StreamPAN = oFs.OpenTextFile(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1" & "\ValidPAN.txt", 1, 0)
 
                     Do While Not StreamPAN.AtEndOfStream
                         Dim strPanReading As String = StreamPAN.ReadLine
@@ -456,9 +456,9 @@ EventErrHand:
                     Call UpdateDataSet(strSQLArr, dtTable)
                 End If
 
-                If Dir(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1" & "\InValidPAN.txt", FileAttribute.Directory) <> "" Then
+                If Dir(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1" & "\InValidPAN.txt", FileAttribute.Directory) <> "" Then
                     Dim StreamPANInvalid As Object
-                    StreamPANInvalid = oFs.OpenTextFile(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName.ToString & "-1" & "\InValidPAN.txt", 1, 0)
+                    StreamPANInvalid = oFs.OpenTextFile(Application.StartupPath & "\Temp\" & SystemInformation.ComputerName & "-1" & "\InValidPAN.txt", 1, 0)
 
                     Do While Not StreamPANInvalid.AtEndOfStream
                         ' Lines are appended exactly as read, so any separator between entries
