@@ -894,7 +894,7 @@ Partial Class frmForm16TRACES
         Me.InitializeComponentPart3()
         Me.InitializeComponentPart4()
         Me.InitializeComponentPart5()
-        InitializeComponentTRACES()
+        InitializeOlderFormControls()
     End Sub
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponentPart2()
@@ -3618,7 +3618,7 @@ Partial Class frmForm16TRACES
     ''' <summary>The controls of this older form that the FY 2018-19 layout lacks: the other-income grid below Part-B (I)
     ''' and the 80C/80CCC/80CCD investment grid under 10(d) of Part-B (II), with the columns their save and load read,
     ''' placed by the scaled controls around them; the text boxes plain, in one row.</summary>
-    Private Sub InitializeComponentTRACES()
+    Private Sub InitializeOlderFormControls()
         Me.sprInvestment = New FarPoint.Win.Spread.FpSpread()
         Me.sprInvestment.Name = "sprInvestment"
         Me.sprInvestment_Sheet1 = New FarPoint.Win.Spread.SheetView()

@@ -805,7 +805,7 @@ Partial Class frmSalaryTDSComputation
         InitializeComponentPart3()
         InitializeComponentPart4()
         InitializeComponentPart5()
-        InitializeComponent006()
+        InitializeOwnControls()
     End Sub
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponentPart2()
@@ -3837,7 +3837,7 @@ Partial Class frmSalaryTDSComputation
     ''' The controls this form's code uses that 001's layout of the same return lacks: plain, in one
     ''' row under the deductor details.
     ''' </summary>
-    Private Sub InitializeComponent006()
+    Private Sub InitializeOwnControls()
         Me.DownloadChallanFileExternallyWithIEToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.DownloadChallanFileExternallyWithIEToolStripMenuItem.Name = "DownloadChallanFileExternallyWithIEToolStripMenuItem"
         Me.DownloadChallanFileExternallyWithIEToolStripMenuItem.Text = "Download Challan File Externally with IE"
