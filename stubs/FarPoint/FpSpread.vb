@@ -508,7 +508,7 @@ Namespace FarPoint.Win.Spread
             If gray.A = 0 Then gray = BackColor
             If gray.A = 0 Then gray = If(Parent Is Nothing OrElse Parent.BackColor.A = 0, SystemColors.Control, Parent.BackColor)
             Using b As New SolidBrush(gray) : g.FillRectangle(b, New Rectangle(0, 0, ClientSize.Width, ClientSize.Height)) : End Using
-            Dim hdrBack = If(s.ColumnHeader.DefaultStyle.BackColor.A = 0, SystemColors.Control, s.ColumnHeader.DefaultStyle.BackColor)
+            Dim columnHeaderBack = If(s.ColumnHeader.DefaultStyle.BackColor.A = 0, SystemColors.Control, s.ColumnHeader.DefaultStyle.BackColor)
             Dim covered As New HashSet(Of Long)
             For Each vr In rows
                 For Each vc In cols
@@ -572,7 +572,7 @@ Namespace FarPoint.Win.Spread
                         End If
                         If hr > 0 AndAlso IsCoveredVertically(hs, hr, c) Then Continue For
                         Dim text = If(hr = hs.RowCount - 1 AndAlso (d Is Nothing OrElse d.Value Is Nothing), s.AutoColumnText(c), s.GetText(hs, hr, c))
-                        Dim back = If(hs.EffBackColor(hr, c).A = 0, hdrBack, hs.EffBackColor(hr, c))
+                        Dim back = If(hs.EffBackColor(hr, c).A = 0, columnHeaderBack, hs.EffBackColor(hr, c))
                         If s.IsAnyCellInColumnSelected(c) OrElse c = s.ActiveColumnIndex Then back = ControlPaint.Dark(back, 0.05F)
                         Using b As New SolidBrush(back) : g.FillRectangle(b, rect) : End Using
                         g.DrawRectangle(SystemPens.ControlDark, rect.X, rect.Y, rect.Width - 1, rect.Height - 1)
@@ -592,13 +592,13 @@ Namespace FarPoint.Win.Spread
             ' row header
             If s.RowHeader.Visible Then
                 Dim hs = s.RowHeader.Store
-                Dim back0 = If(s.RowHeader.DefaultStyle.BackColor.A = 0, SystemColors.Control, s.RowHeader.DefaultStyle.BackColor)
+                Dim rowHeaderBack = If(s.RowHeader.DefaultStyle.BackColor.A = 0, SystemColors.Control, s.RowHeader.DefaultStyle.BackColor)
                 For Each vr In rows
                     Dim x = 0
                     For hc = 0 To hs.ColumnCount - 1
                         Dim w = CInt(hs.ColumnWidth(hc))
                         Dim rect As New Rectangle(x, vr.Item2, w, vr.Item3)
-                        Dim back = back0
+                        Dim back = rowHeaderBack
                         If s.IsAnyCellInRowSelected(vr.Item1) OrElse vr.Item1 = s.ActiveRowIndex Then back = ControlPaint.Dark(back, 0.05F)
                         Using b As New SolidBrush(back) : g.FillRectangle(b, rect) : End Using
                         g.DrawRectangle(SystemPens.ControlDark, rect.X, rect.Y, rect.Width - 1, rect.Height - 1)

@@ -231,7 +231,7 @@ Namespace FarPoint.Win.Spread
                 Return store.CellAt(r1, c1, False)
             End Get
         End Property
-        Private Sub Each_(action As Action(Of CellData))
+        Private Sub ForEachCell(action As Action(Of CellData))
             For r = r1 To r2
                 For c = c1 To c2
                     Dim d = store.CellAt(r, c, True)
@@ -284,7 +284,7 @@ Namespace FarPoint.Win.Spread
                 Return store.EffCellType(r1, c1)
             End Get
             Set(v As ICellType)
-                Each_(Sub(d) d.CellType = v)
+                ForEachCell(Sub(d) d.CellType = v)
             End Set
         End Property
         Public ReadOnly Property Editor As ICellEditor
@@ -297,7 +297,7 @@ Namespace FarPoint.Win.Spread
                 Return store.EffLocked(r1, c1)
             End Get
             Set(v As Boolean)
-                Each_(Sub(d) d.Locked = v)
+                ForEachCell(Sub(d) d.Locked = v)
             End Set
         End Property
         Public Property BackColor As Color
@@ -305,7 +305,7 @@ Namespace FarPoint.Win.Spread
                 Return store.EffBackColor(r1, c1)
             End Get
             Set(v As Color)
-                Each_(Sub(d) d.BackColor = v)
+                ForEachCell(Sub(d) d.BackColor = v)
             End Set
         End Property
         Public Property ForeColor As Color
@@ -313,7 +313,7 @@ Namespace FarPoint.Win.Spread
                 Return store.EffForeColor(r1, c1)
             End Get
             Set(v As Color)
-                Each_(Sub(d) d.ForeColor = v)
+                ForEachCell(Sub(d) d.ForeColor = v)
             End Set
         End Property
         Public Property Font As Font
@@ -321,7 +321,7 @@ Namespace FarPoint.Win.Spread
                 Return store.EffFont(r1, c1)
             End Get
             Set(v As Font)
-                Each_(Sub(d) d.Font = v)
+                ForEachCell(Sub(d) d.Font = v)
             End Set
         End Property
         Public Property HorizontalAlignment As CellHorizontalAlignment
@@ -329,7 +329,7 @@ Namespace FarPoint.Win.Spread
                 Return store.EffHAlign(r1, c1)
             End Get
             Set(v As CellHorizontalAlignment)
-                Each_(Sub(d) d.HAlign = v)
+                ForEachCell(Sub(d) d.HAlign = v)
             End Set
         End Property
         Public Property VerticalAlignment As CellVerticalAlignment
@@ -337,7 +337,7 @@ Namespace FarPoint.Win.Spread
                 Return store.EffVAlign(r1, c1)
             End Get
             Set(v As CellVerticalAlignment)
-                Each_(Sub(d) d.VAlign = v)
+                ForEachCell(Sub(d) d.VAlign = v)
             End Set
         End Property
         Public Property TabStop As Boolean
@@ -346,7 +346,7 @@ Namespace FarPoint.Win.Spread
                 Return d Is Nothing OrElse Not d.TabStop.HasValue OrElse d.TabStop.Value
             End Get
             Set(v As Boolean)
-                Each_(Sub(d) d.TabStop = v)
+                ForEachCell(Sub(d) d.TabStop = v)
             End Set
         End Property
         Public Property RowSpan As Integer
@@ -374,7 +374,7 @@ Namespace FarPoint.Win.Spread
                 Return Data?.Tag
             End Get
             Set(v As Object)
-                Each_(Sub(d) d.Tag = v)
+                ForEachCell(Sub(d) d.Tag = v)
             End Set
         End Property
         Public Property Note As String
@@ -382,7 +382,7 @@ Namespace FarPoint.Win.Spread
                 Return If(Data?.Note, "")
             End Get
             Set(v As String)
-                Each_(Sub(d) d.Note = v)
+                ForEachCell(Sub(d) d.Note = v)
             End Set
         End Property
         Public Property NoteStyle As NoteStyle
@@ -390,7 +390,7 @@ Namespace FarPoint.Win.Spread
                 Return If(Data?.NoteStyle, NoteStyle.PopupNote)
             End Get
             Set(v As NoteStyle)
-                Each_(Sub(d) d.NoteStyle = v)
+                ForEachCell(Sub(d) d.NoteStyle = v)
             End Set
         End Property
         Public Property NoteIndicatorColor As Color
@@ -398,7 +398,7 @@ Namespace FarPoint.Win.Spread
                 Return If(Data?.NoteIndicatorColor, Color.Red)
             End Get
             Set(v As Color)
-                Each_(Sub(d) d.NoteIndicatorColor = v)
+                ForEachCell(Sub(d) d.NoteIndicatorColor = v)
             End Set
         End Property
         Public Property Border As FarPoint.Win.LineBorder
@@ -406,7 +406,7 @@ Namespace FarPoint.Win.Spread
                 Return Data?.Border
             End Get
             Set(v As FarPoint.Win.LineBorder)
-                Each_(Sub(d) d.Border = v)
+                ForEachCell(Sub(d) d.Border = v)
             End Set
         End Property
         Public Property ParseFormatString As String
@@ -414,7 +414,7 @@ Namespace FarPoint.Win.Spread
                 Return Data?.ParseFormatString
             End Get
             Set(v As String)
-                Each_(Sub(d) d.ParseFormatString = v)
+                ForEachCell(Sub(d) d.ParseFormatString = v)
             End Set
         End Property
         Public Property ParseFormatInfo As IFormatProvider
@@ -422,7 +422,7 @@ Namespace FarPoint.Win.Spread
                 Return Data?.ParseFormatInfo
             End Get
             Set(v As IFormatProvider)
-                Each_(Sub(d) d.ParseFormatInfo = v)
+                ForEachCell(Sub(d) d.ParseFormatInfo = v)
             End Set
         End Property
         Public Property VisualStyles As FarPoint.Win.VisualStyles
@@ -430,7 +430,7 @@ Namespace FarPoint.Win.Spread
                 Return If(Data?.VisualStyles, FarPoint.Win.VisualStyles.Auto)
             End Get
             Set(v As FarPoint.Win.VisualStyles)
-                Each_(Sub(d) d.VisualStyles = v)
+                ForEachCell(Sub(d) d.VisualStyles = v)
             End Set
         End Property
     End Class
@@ -471,7 +471,7 @@ Namespace FarPoint.Win.Spread
                 Return If(store.ColAt(index1), New AxisData)
             End Get
         End Property
-        Private Sub Each_(action As Action(Of AxisData))
+        Private Sub ForEachColumn(action As Action(Of AxisData))
             If isDefault Then
                 action(store.ColDefault)
             Else
@@ -487,7 +487,7 @@ Namespace FarPoint.Win.Spread
                 Return If(isDefault, If(store.ColDefault.Size >= 0, store.ColDefault.Size, store.DefaultColumnWidth), store.ColumnWidth(index1))
             End Get
             Set(v As Single)
-                Each_(Sub(a) a.Size = v)
+                ForEachColumn(Sub(a) a.Size = v)
             End Set
         End Property
         ''' <summary>The column's caption: the text of its cell in the last column-header row.</summary>
@@ -504,7 +504,7 @@ Namespace FarPoint.Win.Spread
                 Return Data.Visible
             End Get
             Set(v As Boolean)
-                Each_(Sub(a) a.Visible = v)
+                ForEachColumn(Sub(a) a.Visible = v)
             End Set
         End Property
         Public Property Locked As Boolean
@@ -512,7 +512,7 @@ Namespace FarPoint.Win.Spread
                 Return Data.Locked.GetValueOrDefault(store.Sheet IsNot Nothing AndAlso store.Sheet.DefaultStyle.Locked)
             End Get
             Set(v As Boolean)
-                Each_(Sub(a) a.Locked = v)
+                ForEachColumn(Sub(a) a.Locked = v)
             End Set
         End Property
         Public Property CellType As ICellType
@@ -520,7 +520,7 @@ Namespace FarPoint.Win.Spread
                 Return If(Data.CellType, store.ColDefault.CellType)
             End Get
             Set(v As ICellType)
-                Each_(Sub(a) a.CellType = v)
+                ForEachColumn(Sub(a) a.CellType = v)
             End Set
         End Property
         Public ReadOnly Property Editor As ICellEditor
@@ -533,7 +533,7 @@ Namespace FarPoint.Win.Spread
                 Return Data.BackColor
             End Get
             Set(v As Color)
-                Each_(Sub(a) a.BackColor = v)
+                ForEachColumn(Sub(a) a.BackColor = v)
             End Set
         End Property
         Public Property Font As Font
@@ -541,7 +541,7 @@ Namespace FarPoint.Win.Spread
                 Return Data.Font
             End Get
             Set(v As Font)
-                Each_(Sub(a) a.Font = v)
+                ForEachColumn(Sub(a) a.Font = v)
             End Set
         End Property
         Public Property HorizontalAlignment As CellHorizontalAlignment
@@ -549,7 +549,7 @@ Namespace FarPoint.Win.Spread
                 Return Data.HAlign.GetValueOrDefault(CellHorizontalAlignment.General)
             End Get
             Set(v As CellHorizontalAlignment)
-                Each_(Sub(a) a.HAlign = v)
+                ForEachColumn(Sub(a) a.HAlign = v)
             End Set
         End Property
         Public Property VerticalAlignment As CellVerticalAlignment
@@ -557,7 +557,7 @@ Namespace FarPoint.Win.Spread
                 Return Data.VAlign.GetValueOrDefault(CellVerticalAlignment.General)
             End Get
             Set(v As CellVerticalAlignment)
-                Each_(Sub(a) a.VAlign = v)
+                ForEachColumn(Sub(a) a.VAlign = v)
             End Set
         End Property
         Public Property AllowAutoFilter As Boolean
@@ -565,7 +565,7 @@ Namespace FarPoint.Win.Spread
                 Return Data.AllowAutoFilter
             End Get
             Set(v As Boolean)
-                Each_(Sub(a) a.AllowAutoFilter = v)
+                ForEachColumn(Sub(a) a.AllowAutoFilter = v)
             End Set
         End Property
         Public Property AllowAutoSort As Boolean
@@ -573,7 +573,7 @@ Namespace FarPoint.Win.Spread
                 Return Data.AllowAutoSort
             End Get
             Set(v As Boolean)
-                Each_(Sub(a) a.AllowAutoSort = v)
+                ForEachColumn(Sub(a) a.AllowAutoSort = v)
             End Set
         End Property
         Public Property MergePolicy As Model.MergePolicy
@@ -581,7 +581,7 @@ Namespace FarPoint.Win.Spread
                 Return Data.MergePolicy
             End Get
             Set(v As Model.MergePolicy)
-                Each_(Sub(a) a.MergePolicy = v)
+                ForEachColumn(Sub(a) a.MergePolicy = v)
             End Set
         End Property
         Public Property Resizable As Boolean
@@ -589,7 +589,7 @@ Namespace FarPoint.Win.Spread
                 Return Data.Resizable
             End Get
             Set(v As Boolean)
-                Each_(Sub(a) a.Resizable = v)
+                ForEachColumn(Sub(a) a.Resizable = v)
             End Set
         End Property
         Public Property Tag As Object
@@ -597,7 +597,7 @@ Namespace FarPoint.Win.Spread
                 Return Data.Tag
             End Get
             Set(v As Object)
-                Each_(Sub(a) a.Tag = v)
+                ForEachColumn(Sub(a) a.Tag = v)
             End Set
         End Property
         Public Property VisualStyles As FarPoint.Win.VisualStyles
@@ -605,7 +605,7 @@ Namespace FarPoint.Win.Spread
                 Return Data.VisualStyles
             End Get
             Set(v As FarPoint.Win.VisualStyles)
-                Each_(Sub(a) a.VisualStyles = v)
+                ForEachColumn(Sub(a) a.VisualStyles = v)
             End Set
         End Property
         ''' <summary>The width that fits the column's widest text.</summary>
@@ -666,7 +666,7 @@ Namespace FarPoint.Win.Spread
                 Return If(store.RowAt(index1), New AxisData)
             End Get
         End Property
-        Private Sub Each_(action As Action(Of AxisData))
+        Private Sub ForEachRow(action As Action(Of AxisData))
             If isDefault Then
                 action(store.RowDefault)
             Else
@@ -682,7 +682,7 @@ Namespace FarPoint.Win.Spread
                 Return If(isDefault, If(store.RowDefault.Size >= 0, store.RowDefault.Size, store.DefaultRowHeight), store.RowHeight(index1))
             End Get
             Set(v As Single)
-                Each_(Sub(a) a.Size = v)
+                ForEachRow(Sub(a) a.Size = v)
             End Set
         End Property
         Public Property Visible As Boolean
@@ -690,7 +690,7 @@ Namespace FarPoint.Win.Spread
                 Return Data.Visible
             End Get
             Set(v As Boolean)
-                Each_(Sub(a) a.Visible = v)
+                ForEachRow(Sub(a) a.Visible = v)
             End Set
         End Property
         Public Sub ResetVisible()
@@ -701,7 +701,7 @@ Namespace FarPoint.Win.Spread
                 Return Data.Locked.GetValueOrDefault(store.Sheet IsNot Nothing AndAlso store.Sheet.DefaultStyle.Locked)
             End Get
             Set(v As Boolean)
-                Each_(Sub(a) a.Locked = v)
+                ForEachRow(Sub(a) a.Locked = v)
             End Set
         End Property
         Public Property CellType As ICellType
@@ -709,7 +709,7 @@ Namespace FarPoint.Win.Spread
                 Return Data.CellType
             End Get
             Set(v As ICellType)
-                Each_(Sub(a) a.CellType = v)
+                ForEachRow(Sub(a) a.CellType = v)
             End Set
         End Property
         Public Property BackColor As Color
@@ -717,7 +717,7 @@ Namespace FarPoint.Win.Spread
                 Return Data.BackColor
             End Get
             Set(v As Color)
-                Each_(Sub(a) a.BackColor = v)
+                ForEachRow(Sub(a) a.BackColor = v)
             End Set
         End Property
         Public Property Font As Font
@@ -725,7 +725,7 @@ Namespace FarPoint.Win.Spread
                 Return Data.Font
             End Get
             Set(v As Font)
-                Each_(Sub(a) a.Font = v)
+                ForEachRow(Sub(a) a.Font = v)
             End Set
         End Property
         Public Property HorizontalAlignment As CellHorizontalAlignment
@@ -733,7 +733,7 @@ Namespace FarPoint.Win.Spread
                 Return Data.HAlign.GetValueOrDefault(CellHorizontalAlignment.General)
             End Get
             Set(v As CellHorizontalAlignment)
-                Each_(Sub(a) a.HAlign = v)
+                ForEachRow(Sub(a) a.HAlign = v)
             End Set
         End Property
         Public Property VerticalAlignment As CellVerticalAlignment
@@ -741,7 +741,7 @@ Namespace FarPoint.Win.Spread
                 Return Data.VAlign.GetValueOrDefault(CellVerticalAlignment.General)
             End Get
             Set(v As CellVerticalAlignment)
-                Each_(Sub(a) a.VAlign = v)
+                ForEachRow(Sub(a) a.VAlign = v)
             End Set
         End Property
         Public Property Border As FarPoint.Win.LineBorder
@@ -749,7 +749,7 @@ Namespace FarPoint.Win.Spread
                 Return Data.Border
             End Get
             Set(v As FarPoint.Win.LineBorder)
-                Each_(Sub(a) a.Border = v)
+                ForEachRow(Sub(a) a.Border = v)
             End Set
         End Property
         Public Property VisualStyles As FarPoint.Win.VisualStyles
@@ -757,7 +757,7 @@ Namespace FarPoint.Win.Spread
                 Return Data.VisualStyles
             End Get
             Set(v As FarPoint.Win.VisualStyles)
-                Each_(Sub(a) a.VisualStyles = v)
+                ForEachRow(Sub(a) a.VisualStyles = v)
             End Set
         End Property
         ''' <summary>The height that fits the row's tallest text.</summary>
