@@ -408,8 +408,7 @@ Namespace FarPoint.Win.Spread
             Dim area = DataArea
             If r >= FrozenRows AndAlso area.Height > 0 Then
                 Do
-                    Dim vr = VisibleRows()
-                    Dim hit = vr.FirstOrDefault(Function(t) t.Item1 = r)
+                    Dim hit = VisibleRows().FirstOrDefault(Function(t) t.Item1 = r)
                     If hit IsNot Nothing AndAlso hit.Item2 + hit.Item3 <= area.Bottom Then Exit Do
                     If topRow >= r OrElse topRow >= s.RowCount - 1 Then Exit Do
                     topRow += 1
@@ -417,8 +416,7 @@ Namespace FarPoint.Win.Spread
             End If
             If c >= FrozenCols AndAlso area.Width > 0 Then
                 Do
-                    Dim vc = VisibleCols()
-                    Dim hit = vc.FirstOrDefault(Function(t) t.Item1 = c)
+                    Dim hit = VisibleCols().FirstOrDefault(Function(t) t.Item1 = c)
                     If hit IsNot Nothing AndAlso hit.Item2 + hit.Item3 <= area.Right Then Exit Do
                     If leftCol >= c OrElse leftCol >= s.ColumnCount - 1 Then Exit Do
                     leftCol += 1
@@ -1215,8 +1213,7 @@ Namespace FarPoint.Win.Spread
             editor = ct.CreateEditor()
             ct.ActiveEditor = editor
             loadingEditor = True
-            Dim fnt = If(s.Data.EffFont(r, c), Font)
-            editor.Font = fnt
+            editor.Font = If(s.Data.EffFont(r, c), Font)
             Dim back = s.Data.EffBackColor(r, c)
             If Not back.IsEmpty AndAlso back.A = 255 Then editor.BackColor = back
             ct.LoadEditor(editor, editOriginal)
