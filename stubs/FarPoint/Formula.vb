@@ -39,7 +39,7 @@ Namespace FarPoint.Win.Spread
                 Me.sheet = sheet : s = text.Replace(" ", "").ToUpperInvariant() : Me.row = row : Me.column = column
             End Sub
             Private Function Peek() As Char
-                Return If(pos < s.Length, s(pos), ChrW(0))
+                Return If(pos < s.Length, s(pos), ControlChars.NullChar)
             End Function
             Public Function Expression() As Double
                 Dim v = Term()

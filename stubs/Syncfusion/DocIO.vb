@@ -20,7 +20,7 @@ Namespace Syncfusion.DocIO.DLS
             If text.StartsWith("{\rtf") Then
                 ReadRtf(text, sec)
             Else
-                For Each l In text.Replace(vbCrLf, vbLf).Split(ChrW(10))
+                For Each l In text.Replace(vbCrLf, vbLf).Split(ControlChars.Lf)
                     sec.Paragraphs.Add(New WParagraph With {.Text = l})
                 Next
             End If

@@ -41,7 +41,7 @@ Public Class DeducteeMasterTests
                                Ctl(Of ComboBox)(f, "cboSearchBy").Text = "Name"
                                Dim box = Ctl(Of TextBox)(f, "txtSearch")
                                box.Text = "BINA"
-                               GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, New Object() {New KeyPressEventArgs(ChrW(13))})
+                               GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, New Object() {New KeyPressEventArgs(ControlChars.Cr)})
                                Return Rows(Field(Of SheetView)(f, "sprDeducteeMaster_Sheet1"))
                            End Function)
         Assert.Equal({"BINA RAO"}, found)
