@@ -74,7 +74,6 @@ Namespace FarPoint.Win.Spread.CellType
             Dim t As New TextBox With {.BorderStyle = BorderStyle.None, .MaxLength = If(MaxLength > 0, MaxLength, 32767),
                 .CharacterCasing = CharacterCasing, .Multiline = Multiline, .WordWrap = WordWrap, .ReadOnly = [ReadOnly]}
             If PasswordChar <> Nothing Then t.PasswordChar = PasswordChar
-            Dim cs = CharacterSet
             AddHandler t.KeyPress, Sub(s, e) If Not AllowChar(e.KeyChar) Then e.Handled = True
             Return t
         End Function

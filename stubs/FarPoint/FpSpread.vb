@@ -830,7 +830,6 @@ Namespace FarPoint.Win.Spread
         Protected Overrides Sub OnMouseUp(e As MouseEventArgs)
             MyBase.OnMouseUp(e)
             If resizeCol >= 0 Then
-                Dim c = resizeCol
                 resizeCol = -1
                 Capture = False
                 RaiseEvent ColumnWidthChanged(Me, New ColumnWidthChangedEventArgs)
@@ -1352,7 +1351,7 @@ Namespace FarPoint.Win.Spread
         End Sub
         Private Sub Combo_DropDownClosed(sender As Object, e As EventArgs)
             If sender IsNot editor Then Return
-            Dim ed = editor, s = editSheet, r = editRow, c = editCol
+            Dim r = editRow, c = editCol
             StopEditing(True)
             RaiseEvent ComboCloseUp(Me, New EditorNotifyEventArgs(r, c))
         End Sub

@@ -3,7 +3,7 @@
 Public Class Report3CDTests
     <Fact>
     Public Sub FromComputation_SumsTheSavedDeducteeRowUnderItsSection()
-        Dim no = NewAssessee()
+        NewAssessee()
         Ui.Messages.Clear()
         Ui.Run(Sub() Click(List(), "lbl26Q1_Click"))
         Dim f = OpenForm("frmNonSalaryTDS")

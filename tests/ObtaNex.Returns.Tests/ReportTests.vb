@@ -73,7 +73,7 @@ End Class
 Public Class ReturnStatusTests
     <Fact>
     Public Sub ClientList_TicksTheSavedQuarter()
-        Dim no = NewAssessee()
+        NewAssessee()
         Assert.Equal("", Ui.Run(Function() Field(Of Control)(List(), "lbl26Q1").Text))
         Save26QQuarter()
         Dim ticks = Ui.Run(Function()
