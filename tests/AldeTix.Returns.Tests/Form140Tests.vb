@@ -4,9 +4,8 @@ Public Class Form140Tests
     <Fact>
     Public Sub DeducteeRow_IsSavedAndReloaded()
         Dim no = Deductor.Selected()
-        Dim table = "TDSForm140_NonSalaryTDSTransaction_2026_2027"
         Try
-            Sql("Delete From " & table & " Where AssesseeNo=" & no)
+            Sql("Delete From " & Form140Table & " Where AssesseeNo=" & no)
         Catch
         End Try
         Ui.Messages.Clear()
@@ -26,8 +25,8 @@ Public Class Form140Tests
                                 Dim list = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprTransDetails_Sheet1")
                                 Return Enumerable.Range(0, list.RowCount).Any(Function(r) Enumerable.Range(0, list.ColumnCount).Any(Function(c) list.Cells(r, c).Text = "SUPPLIER ONE"))
                             End Function)
-        Assert.Equal("50000", CStr(Sql("Select AmountPaid From " & table & " Where AssesseeNo=" & no & " And DeducteeName='SUPPLIER ONE'")))
-        Assert.Equal("Q1", CStr(Sql("Select Quarter From " & table & " Where AssesseeNo=" & no)))
+        Assert.Equal("50000", CStr(Sql("Select AmountPaid From " & Form140Table & " Where AssesseeNo=" & no & " And DeducteeName='SUPPLIER ONE'")))
+        Assert.Equal("Q1", CStr(Sql("Select Quarter From " & Form140Table & " Where AssesseeNo=" & no)))
         Assert.True(listed, String.Join(" | ", Ui.Messages))
 
         ' The return file (F9) is held back in the unlicensed demo, with the form's message.
