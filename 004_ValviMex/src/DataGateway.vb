@@ -192,19 +192,19 @@ L1:
     End Function
 
     Public Shared Function ExecuteQueryTDS(ByVal queryName As String) As Integer
-        Dim fid As Integer = 0
+        Dim rowsAffected As Integer = 0
 
         On Error GoTo L0
 
         CheckDatabaseConnection()
         Dim cmd As New SqlCommand(queryName, cnTPTDS)
         cmd.CommandType = CommandType.Text
-        fid = cmd.ExecuteNonQuery()
+        rowsAffected = cmd.ExecuteNonQuery()
         cmd = Nothing
 
         ' On error, control reaches End Function without a Return. After the message the function
         ' yields the Integer default 0, the same value as a statement that touched no rows.
-        Return fid
+        Return rowsAffected
 L0:
         MsgBox("Error : DataGateway - ExecuteQueryTDS :- " & vbNewLine & Err.Description)
     End Function
