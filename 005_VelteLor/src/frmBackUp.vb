@@ -27,8 +27,7 @@ Public Class frmBackUp
         mskTime.Text = "06:00"
         Try
             If Dir(Application.StartupPath & "\GalreRen e-TDS 2015 Auto Backup.xml", FileAttribute.Normal) <> "" Then
-                Dim dssave As String = Application.StartupPath & "\GalreRen e-TDS 2015 Auto Backup.xml"
-                dsApplicationSetting.ReadXml(dssave)
+                dsApplicationSetting.ReadXml(Application.StartupPath & "\GalreRen e-TDS 2015 Auto Backup.xml")
                 If dsApplicationSetting.Tables(0).Rows.Count > 0 Then
                     BackUpPath = dsApplicationSetting.Tables(0).Rows(0).Item("Path").ToString
                 End If
@@ -293,8 +292,7 @@ E2:
         ' If ApplicationSetting.xml is missing, ds has no tables, and Tables(0) below raises an
         ' error handled at E1.
         If Dir(Application.StartupPath & "\ApplicationSetting.xml", FileAttribute.Normal) <> "" Then
-            Dim dssave As String = Application.StartupPath & "\ApplicationSetting.xml"
-            ds.ReadXml(dssave)
+            ds.ReadXml(Application.StartupPath & "\ApplicationSetting.xml")
         End If
         Me.Cursor = Cursors.WaitCursor
         Dim flOpen As New OpenFileDialog
@@ -370,8 +368,7 @@ E2:
         Dim strMasterConnectionString As String = ""
         Dim ds As New DataSet
         If Dir(Application.StartupPath & "\ApplicationSetting.xml", FileAttribute.Normal) <> "" Then
-            Dim dssave As String = Application.StartupPath & "\ApplicationSetting.xml"
-            ds.ReadXml(dssave)
+            ds.ReadXml(Application.StartupPath & "\ApplicationSetting.xml")
         End If
         If strMasterConnectionString = "" Then
             If (ds.Tables(0).Select("KeyName ='SQLConnectionString'")).Length > 0 Then
@@ -525,8 +522,7 @@ E2:
         Dim dsApp As New DataSet
 
         If Dir(Application.StartupPath & "\ApplicationSetting.xml", FileAttribute.Normal) <> "" Then
-            Dim dssave As String = Application.StartupPath & "\ApplicationSetting.xml"
-            dsApp.ReadXml(dssave)
+            dsApp.ReadXml(Application.StartupPath & "\ApplicationSetting.xml")
         End If
 
         dtApp = dsApp.Tables(0)
