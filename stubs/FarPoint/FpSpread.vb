@@ -408,8 +408,7 @@ Namespace FarPoint.Win.Spread
             Dim area = DataArea
             If r >= FrozenRows AndAlso area.Height > 0 Then
                 Do
-                    Dim vr = VisibleRows()
-                    Dim hit = vr.FirstOrDefault(Function(t) t.Item1 = r)
+                    Dim hit = VisibleRows().FirstOrDefault(Function(t) t.Item1 = r)
                     If hit IsNot Nothing AndAlso hit.Item2 + hit.Item3 <= area.Bottom Then Exit Do
                     If topRow >= r OrElse topRow >= s.RowCount - 1 Then Exit Do
                     topRow += 1
@@ -417,8 +416,7 @@ Namespace FarPoint.Win.Spread
             End If
             If c >= FrozenCols AndAlso area.Width > 0 Then
                 Do
-                    Dim vc = VisibleCols()
-                    Dim hit = vc.FirstOrDefault(Function(t) t.Item1 = c)
+                    Dim hit = VisibleCols().FirstOrDefault(Function(t) t.Item1 = c)
                     If hit IsNot Nothing AndAlso hit.Item2 + hit.Item3 <= area.Right Then Exit Do
                     If leftCol >= c OrElse leftCol >= s.ColumnCount - 1 Then Exit Do
                     leftCol += 1
@@ -508,7 +506,7 @@ Namespace FarPoint.Win.Spread
             If gray.A = 0 Then gray = BackColor
             If gray.A = 0 Then gray = If(Parent Is Nothing OrElse Parent.BackColor.A = 0, SystemColors.Control, Parent.BackColor)
             Using b As New SolidBrush(gray) : g.FillRectangle(b, New Rectangle(0, 0, ClientSize.Width, ClientSize.Height)) : End Using
-            Dim hdrBack = If(s.ColumnHeader.DefaultStyle.BackColor.A = 0, SystemColors.Control, s.ColumnHeader.DefaultStyle.BackColor)
+            Dim columnHeaderBack = If(s.ColumnHeader.DefaultStyle.BackColor.A = 0, SystemColors.Control, s.ColumnHeader.DefaultStyle.BackColor)
             Dim covered As New HashSet(Of Long)
             For Each vr In rows
                 For Each vc In cols
@@ -572,7 +570,7 @@ Namespace FarPoint.Win.Spread
                         End If
                         If hr > 0 AndAlso IsCoveredVertically(hs, hr, c) Then Continue For
                         Dim text = If(hr = hs.RowCount - 1 AndAlso (d Is Nothing OrElse d.Value Is Nothing), s.AutoColumnText(c), s.GetText(hs, hr, c))
-                        Dim back = If(hs.EffBackColor(hr, c).A = 0, hdrBack, hs.EffBackColor(hr, c))
+                        Dim back = If(hs.EffBackColor(hr, c).A = 0, columnHeaderBack, hs.EffBackColor(hr, c))
                         If s.IsAnyCellInColumnSelected(c) OrElse c = s.ActiveColumnIndex Then back = ControlPaint.Dark(back, 0.05F)
                         Using b As New SolidBrush(back) : g.FillRectangle(b, rect) : End Using
                         g.DrawRectangle(SystemPens.ControlDark, rect.X, rect.Y, rect.Width - 1, rect.Height - 1)
@@ -592,13 +590,13 @@ Namespace FarPoint.Win.Spread
             ' row header
             If s.RowHeader.Visible Then
                 Dim hs = s.RowHeader.Store
-                Dim back0 = If(s.RowHeader.DefaultStyle.BackColor.A = 0, SystemColors.Control, s.RowHeader.DefaultStyle.BackColor)
+                Dim rowHeaderBack = If(s.RowHeader.DefaultStyle.BackColor.A = 0, SystemColors.Control, s.RowHeader.DefaultStyle.BackColor)
                 For Each vr In rows
                     Dim x = 0
                     For hc = 0 To hs.ColumnCount - 1
                         Dim w = CInt(hs.ColumnWidth(hc))
                         Dim rect As New Rectangle(x, vr.Item2, w, vr.Item3)
-                        Dim back = back0
+                        Dim back = rowHeaderBack
                         If s.IsAnyCellInRowSelected(vr.Item1) OrElse vr.Item1 = s.ActiveRowIndex Then back = ControlPaint.Dark(back, 0.05F)
                         Using b As New SolidBrush(back) : g.FillRectangle(b, rect) : End Using
                         g.DrawRectangle(SystemPens.ControlDark, rect.X, rect.Y, rect.Width - 1, rect.Height - 1)
@@ -832,7 +830,6 @@ Namespace FarPoint.Win.Spread
         Protected Overrides Sub OnMouseUp(e As MouseEventArgs)
             MyBase.OnMouseUp(e)
             If resizeCol >= 0 Then
-                Dim c = resizeCol
                 resizeCol = -1
                 Capture = False
                 RaiseEvent ColumnWidthChanged(Me, New ColumnWidthChangedEventArgs)
@@ -1215,8 +1212,7 @@ Namespace FarPoint.Win.Spread
             editor = ct.CreateEditor()
             ct.ActiveEditor = editor
             loadingEditor = True
-            Dim fnt = If(s.Data.EffFont(r, c), Font)
-            editor.Font = fnt
+            editor.Font = If(s.Data.EffFont(r, c), Font)
             Dim back = s.Data.EffBackColor(r, c)
             If Not back.IsEmpty AndAlso back.A = 255 Then editor.BackColor = back
             ct.LoadEditor(editor, editOriginal)
@@ -1355,7 +1351,7 @@ Namespace FarPoint.Win.Spread
         End Sub
         Private Sub Combo_DropDownClosed(sender As Object, e As EventArgs)
             If sender IsNot editor Then Return
-            Dim ed = editor, s = editSheet, r = editRow, c = editCol
+            Dim r = editRow, c = editCol
             StopEditing(True)
             RaiseEvent ComboCloseUp(Me, New EditorNotifyEventArgs(r, c))
         End Sub
