@@ -80,7 +80,7 @@ Partial Module GalreRen_TDS
     ''' Financial years use "yyyy-yyyy" while assessment years use "yyyy-yy". The newest year comes
     ''' first in each array.
     ''' </summary>
-    Public strFYList() As String = {"2026-2027"}
+    Public strFYList() As String = {"2026-2027", "2025-2026"}
     ''' <summary>
     ''' Each assessment year is one year after its financial year, so financial year 2026-2027 pairs
     ''' with assessment year 2027-28.

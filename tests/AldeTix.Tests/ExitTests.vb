@@ -42,7 +42,11 @@ Public Class ExitTests
 
     Public Shared Sub Main(args As String())
         Program.Start()
-        If args(0) = "Menu" Then
+        ' StartTests: the start alone; the year the client list opens on is written out.
+        If args(0) = "Start" Then
+            Console.WriteLine("year " & Ui.Run(Function() Ctl(Of ComboBox)(DefaultForm("frmAssesseeIndex"), "cboFY").Text))
+            Return
+        ElseIf args(0) = "Menu" Then
             ' Yes to close, Yes to the backup offer.
             Ui.Answers.Enqueue(DialogResult.Yes)
             Ui.Answers.Enqueue(DialogResult.Yes)
