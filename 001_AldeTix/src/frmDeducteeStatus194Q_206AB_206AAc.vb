@@ -196,7 +196,7 @@ ErrHandler:
                 DRF40.Item("VerifiedDate") = sprDeducteeMaster_Sheet1.Cells(intRow, 8).Text.Trim 'VerifiedDate
 
                 DRF40.Item("FormNo") = cboFormNo.Text
-                If lngID = 0 Then
+                If DRF40.RowState = DataRowState.Detached Then
                     DTF40.Rows.Add(DRF40)
                 End If
             End If

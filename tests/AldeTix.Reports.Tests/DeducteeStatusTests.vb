@@ -31,4 +31,45 @@ Public Class DeducteeStatusTests
             Deductor.CloseChildren()
         End Try
     End Sub
+
+    ''' <summary>The list opened by the client list's link.</summary>
+    Private Shared Function Opened() As Form
+        Dim link = Ctl(Of LinkLabel)(DefaultForm("frmAssesseeIndex"), "lnk194Q")
+        GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(link, New Object() {New LinkLabelLinkClickedEventArgs(link.Links(0))})
+        Return DefaultForm("frmDeducteeStatus194Q_206AB_206AAc")
+    End Function
+
+    ''' <summary>Types a value in a cell of the list, as the grid's editor reports it.</summary>
+    Private Shared Sub TypeIn(f As Form, row As Integer, col As Integer, value As String)
+        Field(Of SheetView)(f, "sprDeducteeMaster_Sheet1").Cells(row, col).Text = value
+        f.GetType().GetMethod("sprDeducteeMaster_EditChange", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, {Nothing, New EditorNotifyEventArgs(row, col)})
+    End Sub
+
+    ' A 26Q row found by the PAN search while 27Q is chosen, edited and saved, is kept for 27Q.
+    <Fact>
+    Public Sub RowFoundByPANSearchUnderAnotherFormNo_IsSavedForTheFormNoChosen()
+        Dim no = Deductor.Selected()
+        Sql("Delete From TDS_DeducteeDetails206AB Where AssesseeNo=" & no)
+        Deductor.CloseChildren()
+        Ui.Messages.Clear()
+        Try
+            Ui.Run(Sub()
+                       Dim f = Opened()
+                       Ctl(Of ComboBox)(f, "cboFormNo").SelectedItem = "26Q"
+                       TypeIn(f, 0, 2, "SITA RAM")
+                       TypeIn(f, 0, 3, "AAAPR1234R")
+                       Ctl(Of Button)(f, "btnSave").PerformClick()
+                       Ctl(Of ComboBox)(f, "cboFormNo").SelectedItem = "27Q"
+                       Ctl(Of TextBox)(f, "txtSearch").Text = "AAAPR1234R"
+                       Click(Ctl(Of PictureBox)(f, "picSearch"))
+                       TypeIn(f, 0, 7, "9800000000")
+                       Ctl(Of Button)(f, "btnSave").PerformClick()
+                   End Sub)
+            Assert.Equal({"Data Saved Successfully..", "Data Saved Successfully.."}, Ui.Messages)
+            Assert.Equal("9800000000", CStr(Sql("Select ContactNo From TDS_DeducteeDetails206AB Where AssesseeNo=" & no & " And FormNo='27Q' And PAN='AAAPR1234R'")))
+        Finally
+            Deductor.CloseChildren()
+            Sql("Delete From TDS_DeducteeDetails206AB Where AssesseeNo=" & no)
+        End Try
+    End Sub
 End Class
