@@ -93,7 +93,7 @@ L1:
             End If
 
             Dim strSqlUpdate As String
-            strSqlUpdate = "Update [TDS_UserManagement] Set UserPassword='" & Replace(txtNewPassword.Text, "'", "''") & "' " & _
+            strSqlUpdate = "Update TDS_UserManagement Set UserPassword='" & Replace(txtNewPassword.Text, "'", "''") & "' " & _
                            " Where UserName = '" & Replace(txtUserName.Text, "'", "''") & "'"
             RunSql(strSqlUpdate)
             MsgBox("Password updated successfully", vbInformation)

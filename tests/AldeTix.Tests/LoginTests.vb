@@ -117,4 +117,52 @@ Public Class LoginTests
                    End Sub)
         End Try
     End Sub
+
+    ' A user changes its password in the login dialog (Change Password, old and new password):
+    ' the new one is stored.
+    <Fact>
+    Public Sub AUserChangesItsPasswordAtTheLogin_TheNewOneIsStored()
+        Program.Start()
+        Dim user = "typist" & (DateTime.Now.Ticks Mod 100000).ToString()
+        Dim item = Function() Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "UserManagementToolStripMenuItem")
+        Dim before = Ui.DialogHandler
+        Try
+            Ui.Run(Sub()
+                       item().Visible = True
+                       item().PerformClick()
+                       Dim users = Application.OpenForms.Cast(Of Form)().Last(Function(f) f.Name = "frmUserManagement")
+                       Dim sheet As Object = Field(Of Object)(users, "sprUser_Sheet1")
+                       Dim row As Integer = sheet.NonEmptyRowCount
+                       If sheet.RowCount <= row Then sheet.RowCount = row + 1
+                       sheet.Cells(row, 1).Text = user
+                       sheet.Cells(row, 2).Text = "first"
+                       sheet.Cells(row, 3).Text = "Clerk"
+                       sheet.Cells(row, 5).Text = "No"
+                       Field(Of Button)(users, "btnSaveUserDetails").PerformClick()
+                       users.Close()
+                   End Sub)
+            Ui.Messages.Clear()
+            Dim typed As Boolean
+            Ui.DialogHandler = Function(f As Form)
+                                   If f.Name <> "frmLoginForm" OrElse typed Then Return False
+                                   typed = True
+                                   f.BeginInvoke(New MethodInvoker(Sub()
+                                                                       Field(Of Control)(f, "txtUserName").Text = user
+                                                                       Field(Of Button)(f, "btnChangePassword").PerformClick()
+                                                                       Field(Of Control)(f, "txtOldPassword").Text = "first"
+                                                                       Field(Of Control)(f, "txtNewPassword").Text = "second"
+                                                                       Field(Of Button)(f, "btnUpdatePassword").PerformClick()
+                                                                       f.Close()
+                                                                   End Sub))
+                                   Return True
+                               End Function
+            Ui.Run(Sub() DefaultForm("frmLoginForm").ShowDialog(), 60)
+            Assert.Equal({"Password updated successfully"}, Ui.Messages)
+            Assert.Equal("second", CStr(Sql("Select UserPassword From TDS_UserManagement Where UserName='" & user & "'")))
+        Finally
+            Ui.DialogHandler = before
+            Ui.Run(Sub() item().Visible = False)
+            Sql("Delete From TDS_UserManagement Where UserName='" & user & "'")
+        End Try
+    End Sub
 End Class
