@@ -157,14 +157,40 @@ Partial Public Class MDIParent1
     End Sub
 
     ''' <summary>
-    ''' Form 10B opens for every user. No module permission is checked, even with password security
-    ''' on.
+    ''' Form 10B uses the same permission flow as Form 10A, under the shared "Other Form" key.
     ''' </summary>
     Private Sub Form10BToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Form10BToolStripMenuItem.Click
         frmForm10B.MdiParent = Me
-        frmForm10B.lblAssesseeNo.Text = lnAssesseeNo
-        frmForm10B.Show()
-        frmForm10B.BringToFront()
+        If blnEnablePasswordSecurity = True And strAccessLevel <> "Admin" Then
+            Dim strModulePermission As String = ""
+            strModulePermission = GetModulePermission("Other Form") 'Here ModulePermission and File menu name in DB should be same.
+            Select Case strModulePermission
+                Case "Yes"
+                    frmForm10B.lblAssesseeNo.Text = lnAssesseeNo
+                    frmForm10B.Show()
+                    frmForm10B.BringToFront()
+                Case "No", ""
+                    MsgBox("You don't have permission for Other Form. Contact your Admin User of e-TDS Software", MsgBoxStyle.Information)
+                    Exit Sub
+                Case "Read Only"
+                    frmForm10B.lblAssesseeNo.Text = lnAssesseeNo
+                    frmForm10B.Show()
+                    frmForm10B.BringToFront()
+                    frmForm10B.btnPreview.Enabled = False
+                    frmForm10B.btnPrint.Enabled = False
+                    frmForm10B.btnSave.Enabled = False
+                    Exit Sub
+                Case Else
+                    frmForm10B.lblAssesseeNo.Text = lnAssesseeNo
+                    frmForm10B.Show()
+                    frmForm10B.BringToFront()
+                    Exit Sub
+            End Select
+        Else
+            frmForm10B.lblAssesseeNo.Text = lnAssesseeNo
+            frmForm10B.Show()
+            frmForm10B.BringToFront()
+        End If
     End Sub
 
     ''' <summary>

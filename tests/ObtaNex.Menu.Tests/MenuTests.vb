@@ -65,6 +65,27 @@ Public Class MenuTests
         Assert.Equal(no, CStr(GlobalValue("lnAssesseeNo")))
     End Sub
 
+    <Theory>
+    <InlineData("Form10BToolStripMenuItem", "frmForm10B")>
+    Public Sub OtherFormMenu_WithPasswordSecurityOn_RefusesALevelWithoutOtherFormPermission(item As String, form As String)
+        TheAssessee()
+        Dim level = GlobalValue("strAccessLevel")
+        SetGlobal("blnEnablePasswordSecurity", True)
+        SetGlobal("strAccessLevel", "Menu Clerk")
+        Try
+            Ui.Messages.Clear()
+            Ui.Run(Sub() Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), item).PerformClick())
+            Ui.Pump(200)
+            Dim opened = Ui.Run(Function() OpenForms(form).Where(Function(f) f.Visible).ToList())
+            opened.ForEach(Sub(f) Ui.Run(Sub() f.Close()))
+            Assert.Equal({"You don't have permission for Other Form. Contact your Admin User of e-TDS Software"}, Ui.Messages.ToArray())
+            Assert.Empty(opened)
+        Finally
+            SetGlobal("strAccessLevel", level)
+            SetGlobal("blnEnablePasswordSecurity", False)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub TdsCpcQuickLinks_OpensForTheChosenAssesseeWithoutAnError()
         Dim no = TheAssessee()
