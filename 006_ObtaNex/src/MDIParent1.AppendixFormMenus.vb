@@ -270,14 +270,40 @@ Partial Public Class MDIParent1
     End Sub
 
     ''' <summary>
-    ''' Form 29B opens for every user. No module permission is checked, even with password security
-    ''' on.
+    ''' Form 29B uses the same permission flow as Form 10A, under the shared "Other Form" key.
     ''' </summary>
     Private Sub Form29BToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Form29BToolStripMenuItem.Click
         frmForm29B.MdiParent = Me
-        frmForm29B.lblAssesseeNo.Text = lnAssesseeNo
-        frmForm29B.Show()
-        frmForm29B.BringToFront()
+        If blnEnablePasswordSecurity = True And strAccessLevel <> "Admin" Then
+            Dim strModulePermission As String = ""
+            strModulePermission = GetModulePermission("Other Form") 'Here ModulePermission and File menu name in DB should be same.
+            Select Case strModulePermission
+                Case "Yes"
+                    frmForm29B.lblAssesseeNo.Text = lnAssesseeNo
+                    frmForm29B.Show()
+                    frmForm29B.BringToFront()
+                Case "No", ""
+                    MsgBox("You don't have permission for Other Form. Contact your Admin User of e-TDS Software", MsgBoxStyle.Information)
+                    Exit Sub
+                Case "Read Only"
+                    frmForm29B.lblAssesseeNo.Text = lnAssesseeNo
+                    frmForm29B.Show()
+                    frmForm29B.BringToFront()
+                    frmForm29B.btnPreview.Enabled = False
+                    frmForm29B.btnPrint.Enabled = False
+                    frmForm29B.btnSave.Enabled = False
+                    Exit Sub
+                Case Else
+                    frmForm29B.lblAssesseeNo.Text = lnAssesseeNo
+                    frmForm29B.Show()
+                    frmForm29B.BringToFront()
+                    Exit Sub
+            End Select
+        Else
+            frmForm29B.lblAssesseeNo.Text = lnAssesseeNo
+            frmForm29B.Show()
+            frmForm29B.BringToFront()
+        End If
     End Sub
 
     ''' <summary>

@@ -67,6 +67,7 @@ Public Class MenuTests
 
     <Theory>
     <InlineData("Form10BToolStripMenuItem", "frmForm10B")>
+    <InlineData("Form29BToolStripMenuItem", "frmForm29B")>
     Public Sub OtherFormMenu_WithPasswordSecurityOn_RefusesALevelWithoutOtherFormPermission(item As String, form As String)
         TheAssessee()
         Dim level = GlobalValue("strAccessLevel")
