@@ -289,19 +289,18 @@ Partial Public Class frmAssesseeIndex
 
 
     ''' <summary>
-    ''' The Backup permission check applies only on the non-MySQL path. The MySQL path backs up
-    ''' directly.
+    ''' The Backup permission check applies on both paths. The MySQL path then backs up directly.
     ''' </summary>
     Private Sub picAutoBAckup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picAutoBAckup.Click, picAutoBackupMouseover.Click
-        If blnIsMySql = False Then
-            If blnEnablePasswordSecurity = True And strAccessLevel <> "Admin" Then
-                Dim strPermission As String = ""
-                strPermission = GetModulePermission("Backup")
-                If strPermission = "No" Then
-                    MsgBox("You don't have permission for Backup. Contact your Admin User of e-TDS Software", MsgBoxStyle.Information)
-                    Exit Sub
-                End If
+        If blnEnablePasswordSecurity = True And strAccessLevel <> "Admin" Then
+            Dim strPermission As String = ""
+            strPermission = GetModulePermission("Backup")
+            If strPermission = "No" Then
+                MsgBox("You don't have permission for Backup. Contact your Admin User of e-TDS Software", MsgBoxStyle.Information)
+                Exit Sub
             End If
+        End If
+        If blnIsMySql = False Then
             ' Answering No leaves the method before End, so the application keeps running.
             ' Answering Yes closes the connection, and the process then ends whether or not the
             ' utility was found.

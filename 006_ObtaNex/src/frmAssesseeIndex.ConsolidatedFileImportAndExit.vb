@@ -246,15 +246,15 @@ err_Handler:
     End Sub
 
     Private Sub picAutoBAckup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picAutoBAckup.Click, picAutoBackupMouseover.Click
-        If Not blnIsMySql Then
-            If blnEnablePasswordSecurity And strAccessLevel <> "Admin" Then
-                Dim strData As String = ""
-                strData = GetModulePermission("Backup")
-                If strData = "No" Then
-                    MsgBox("You don't have permission for Backup. Contact your Admin User of e-TDS Software", MsgBoxStyle.Information)
-                    Exit Sub
-                End If
+        If blnEnablePasswordSecurity And strAccessLevel <> "Admin" Then
+            Dim strData As String = ""
+            strData = GetModulePermission("Backup")
+            If strData = "No" Then
+                MsgBox("You don't have permission for Backup. Contact your Admin User of e-TDS Software", MsgBoxStyle.Information)
+                Exit Sub
             End If
+        End If
+        If Not blnIsMySql Then
             Select Case MsgBox("You need to close TaxPro e-TDS Software before starting Backup & Restore Utility." & "" & "Click Yes to close application Or No to run  backup at later time.", MsgBoxStyle.Information + MsgBoxStyle.YesNo)
                 Case MsgBoxResult.No
                     Exit Sub
