@@ -38,21 +38,21 @@ Partial Public Class frm143_NonSalaryTCS
                             If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                      & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' " _
+                                                      & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType " _
                                                       & "And DeducteeCode='" & cboDeducteeCode.SelectedIndex.ToString & "' "
                                 Else
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                      & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' "
+                                                      & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType "
                                 End If
                             Else
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                          & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' " _
-                                                          & "And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " And Branch ='" & cboBranch.Text & "' "
+                                                          & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType " _
+                                                          & "And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " And Branch =@Branch "
                                 Else
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                          & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' " _
-                                                          & "And Branch ='" & cboBranch.Text & "' "
+                                                          & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType " _
+                                                          & "And Branch =@Branch "
                                 End If
                             End If
 
@@ -60,18 +60,18 @@ Partial Public Class frm143_NonSalaryTCS
                             If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode = " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And PANFlag =@PANFlag And DeducteeCode = " & cboDeducteeCode.SelectedIndex.ToString & " "
                                 Else
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And PANFlag =@PANFlag "
                                 End If
                             Else
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And PANFlag =@PANFlag And Branch =@Branch And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                 Else
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And PANFlag =@PANFlag And Branch =@Branch  "
                                 End If
                             End If
 
@@ -80,18 +80,18 @@ Partial Public Class frm143_NonSalaryTCS
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     If GalreRen_TDS.blnIsMySql = False Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And ISNULL(PANFlag,'') ='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And ISNULL(PANFlag,'') ='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And IFNULL(PANFlag,'') ='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And IFNULL(PANFlag,'') ='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                     End If
                                 Else
                                     If GalreRen_TDS.blnIsMySql = False Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And ISNULL(PANFlag,'') ='' "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And ISNULL(PANFlag,'') ='' "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And IFNULL(PANFlag,'') ='' "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And IFNULL(PANFlag,'') ='' "
                                     End If
 
                                 End If
@@ -99,18 +99,18 @@ Partial Public Class frm143_NonSalaryTCS
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     If GalreRen_TDS.blnIsMySql = False Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And ISNULL(PANFlag,'') ='' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And ISNULL(PANFlag,'') ='' And Branch =@Branch  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And IFNULL(PANFlag,'') ='' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And IFNULL(PANFlag,'') ='' And Branch =@Branch  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     End If
                                 Else
                                     If GalreRen_TDS.blnIsMySql = False Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And ISNULL(PANFlag,'') ='' And Branch ='" & cboBranch.Text & "'   "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And ISNULL(PANFlag,'') ='' And Branch =@Branch   "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And IFNULL(PANFlag,'') ='' And Branch ='" & cboBranch.Text & "'   "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And IFNULL(PANFlag,'') ='' And Branch =@Branch   "
                                     End If
                                 End If
                             End If
@@ -122,36 +122,36 @@ Partial Public Class frm143_NonSalaryTCS
                             If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                 Else
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "'  "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType  "
                                 End If
                             Else
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And Branch =@Branch And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                 Else
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And Branch =@Branch  "
                                 End If
                             End If
                         Case "Y", "N"
                             If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And PANFlag =@PANFlag And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                 Else
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "'  "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And PANFlag =@PANFlag  "
                                 End If
                             Else
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "'  And Branch ='" & cboBranch.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And PANFlag =@PANFlag  And Branch =@Branch And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                 Else
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "'  And Branch ='" & cboBranch.Text & "'  "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And PANFlag =@PANFlag  And Branch =@Branch  "
                                 End If
                             End If
                         Case "Blank"
@@ -159,36 +159,36 @@ Partial Public Class frm143_NonSalaryTCS
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     If GalreRen_TDS.blnIsMySql = False Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And ISNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And IFNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                     End If
                                 Else
                                     If GalreRen_TDS.blnIsMySql = False Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And ISNULL(PANFlag ,'')='' "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And IFNULL(PANFlag ,'')='' "
                                     End If
                                 End If
                             Else
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     If GalreRen_TDS.blnIsMySql = False Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And ISNULL(PANFlag ,'')='' And Branch =@Branch  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                 & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                 & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And IFNULL(PANFlag ,'')='' And Branch =@Branch  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     End If
                                 Else
                                     If GalreRen_TDS.blnIsMySql = False Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And ISNULL(PANFlag ,'')='' And Branch =@Branch  "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And IfNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And IfNULL(PANFlag ,'')='' And Branch =@Branch  "
                                     End If
                                 End If
                             End If
@@ -201,10 +201,10 @@ Partial Public Class frm143_NonSalaryTCS
                             If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And TDSSection=@Section And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                 Else
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And TDSSection=@Section "
                                 End If
 
                             Else
@@ -212,10 +212,10 @@ Partial Public Class frm143_NonSalaryTCS
 
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & "  "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And TDSSection=@Section And Branch =@Branch And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & "  "
                                 Else
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "'   "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And TDSSection=@Section And Branch =@Branch   "
                                 End If
 
                             End If
@@ -224,18 +224,18 @@ Partial Public Class frm143_NonSalaryTCS
                             If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                 Else
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And TDSSection=@Section And PANFlag =@PANFlag "
                                 End If
                             Else
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And Branch =@Branch  And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
                                 Else
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And Branch =@Branch  "
                                 End If
                             End If
                         Case "Blank"
@@ -243,18 +243,18 @@ Partial Public Class frm143_NonSalaryTCS
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     If GalreRen_TDS.blnIsMySql = False Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')=''  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')=''  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')=''  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')=''  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     End If
                                 Else
                                     If GalreRen_TDS.blnIsMySql = False Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' "
                                     End If
 
                                 End If
@@ -262,18 +262,18 @@ Partial Public Class frm143_NonSalaryTCS
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     If GalreRen_TDS.blnIsMySql = False Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' And Branch =@Branch  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' And Branch =@Branch  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     End If
                                 Else
                                     If GalreRen_TDS.blnIsMySql = False Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' And Branch =@Branch  "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' And Branch =@Branch  "
                                     End If
                                 End If
                             End If
@@ -285,36 +285,36 @@ Partial Public Class frm143_NonSalaryTCS
                             If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                 Else
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section "
                                 End If
                             Else
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And Branch =@Branch  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                 Else
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "'  "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And Branch =@Branch  "
                                 End If
                             End If
                         Case "Y", "N"
                             If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                 Else
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And PANFlag =@PANFlag "
                                 End If
                             Else
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & "  "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And Branch =@Branch And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & "  "
                                 Else
                                     strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And Branch =@Branch  "
                                 End If
                             End If
                         Case "Blank"
@@ -322,36 +322,36 @@ Partial Public Class frm143_NonSalaryTCS
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     If GalreRen_TDS.blnIsMySql = False Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                     End If
                                 Else
                                     If GalreRen_TDS.blnIsMySql = False Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' "
                                     End If
                                 End If
                             Else
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     If GalreRen_TDS.blnIsMySql = False Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' And Branch =@Branch  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' And Branch =@Branch  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     End If
                                 Else
                                     If GalreRen_TDS.blnIsMySql = False Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' And Branch =@Branch  "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' And Branch =@Branch  "
                                     End If
                                 End If
                             End If
@@ -368,36 +368,36 @@ Partial Public Class frm143_NonSalaryTCS
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType "
                                         End If
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And Branch =@Branch And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And Branch =@Branch And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "' "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And Branch =@Branch "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "' "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And Branch =@Branch "
                                         End If
                                     End If
                                 End If
@@ -406,36 +406,36 @@ Partial Public Class frm143_NonSalaryTCS
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And PANFlag =@PANFlag And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And PANFlag =@PANFlag And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And PANFlag =@PANFlag "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And PANFlag =@PANFlag "
                                         End If
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And PANFlag =@PANFlag And Branch =@Branch  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And PANFlag =@PANFlag And Branch =@Branch  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And PANFlag =@PANFlag And Branch =@Branch  "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And PANFlag =@PANFlag And Branch =@Branch  "
                                         End If
                                     End If
                                 End If
@@ -444,36 +444,36 @@ Partial Public Class frm143_NonSalaryTCS
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And ISNULL(PANFlag ,'')='' And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And IFNULL(PANFlag ,'')='' And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And ISNULL(PANFlag ,'')='' "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And IFNULL(PANFlag ,'')='' "
                                         End If
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And ISNULL(PANFlag ,'')='' And Branch =@Branch  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And IFNULL(PANFlag ,'')='' And Branch =@Branch  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'   "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And ISNULL(PANFlag ,'')='' And Branch =@Branch   "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And IfNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'   "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And IfNULL(PANFlag ,'')='' And Branch =@Branch   "
                                         End If
                                     End If
                                 End If
@@ -484,36 +484,36 @@ Partial Public Class frm143_NonSalaryTCS
                                 If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType "
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And Branch =@Branch And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And Branch =@Branch  "
                                     End If
                                 End If
                             Case "Y", "N"
                                 If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And PANFlag =@PANFlag And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And PANFlag =@PANFlag "
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And PANFlag =@PANFlag And Branch =@Branch  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And PANFlag =@PANFlag And Branch =@Branch  "
                                     End If
                                 End If
                             Case "Blank"
@@ -521,36 +521,36 @@ Partial Public Class frm143_NonSalaryTCS
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And DeducteeCode = " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And ISNULL(PANFlag ,'')='' And DeducteeCode = " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' And DeducteeCode = " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And IFNULL(PANFlag ,'')='' And DeducteeCode = " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And ISNULL(PANFlag ,'')='' "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And IFNULL(PANFlag ,'')='' "
                                         End If
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And ISNULL(PANFlag ,'')='' And Branch =@Branch And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                  & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And IFNULL(PANFlag ,'')='' And Branch =@Branch And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                          & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
+                                                          & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And ISNULL(PANFlag ,'')='' And Branch =@Branch  "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                        & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
+                                                        & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And IFNULL(PANFlag ,'')='' And Branch =@Branch  "
                                         End If
                                     End If
                                 End If
@@ -564,36 +564,36 @@ Partial Public Class frm143_NonSalaryTCS
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And DeducteeCode = " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And DeducteeCode = " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And DeducteeCode = " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And DeducteeCode = " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType "
                                         End If
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And Branch =@Branch  And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                             & "AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                             & "AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And Branch =@Branch  And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And Branch =@Branch  "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And Branch =@Branch  "
                                         End If
                                     End If
                                 End If
@@ -602,36 +602,36 @@ Partial Public Class frm143_NonSalaryTCS
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And PANFlag =@PANFlag And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And PANFlag =@PANFlag And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And PANFlag =@PANFlag "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And PANFlag =@PANFlag "
                                         End If
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & "  "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And PANFlag =@PANFlag And Branch =@Branch  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & "  "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & "  "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And PANFlag =@PANFlag And Branch =@Branch  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & "  "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'   "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And PANFlag =@PANFlag And Branch =@Branch   "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'   "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And PANFlag =@PANFlag And Branch =@Branch   "
                                         End If
                                     End If
                                 End If
@@ -640,36 +640,36 @@ Partial Public Class frm143_NonSalaryTCS
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And ISNULL(PANFlag ,'')='' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And IFNULL(PANFlag ,'')='' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And ISNULL(PANFlag ,'')='' "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And IFNULL(PANFlag ,'')='' "
                                         End If
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And ISNULL(PANFlag ,'')='' And Branch =@Branch  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And IFNULL(PANFlag ,'')='' And Branch =@Branch  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And ISNULL(PANFlag ,'')='' And Branch =@Branch  "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And IFNULL(PANFlag ,'')='' And Branch =@Branch  "
                                         End If
                                     End If
                                 End If
@@ -680,36 +680,36 @@ Partial Public Class frm143_NonSalaryTCS
                                 If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType "
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And Branch =@Branch  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "'   "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And Branch =@Branch   "
                                     End If
                                 End If
                             Case "Y", "N"
                                 If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And PANFlag =@PANFlag And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And PANFlag =@PANFlag "
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'    And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And PANFlag =@PANFlag And Branch =@Branch    And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'    "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And PANFlag =@PANFlag And Branch =@Branch    "
                                     End If
                                 End If
                             Case "Blank"
@@ -717,36 +717,36 @@ Partial Public Class frm143_NonSalaryTCS
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And ISNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And IFNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' "
+                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And ISNULL(PANFlag ,'')='' "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' "
+                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And IFNULL(PANFlag ,'')='' "
                                         End If
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & "  "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And ISNULL(PANFlag ,'')='' And Branch =@Branch  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & "  "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & "  "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And IFNULL(PANFlag ,'')='' And Branch =@Branch  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & "  "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'   "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And ISNULL(PANFlag ,'')='' And Branch =@Branch   "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'   "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And IFNULL(PANFlag ,'')='' And Branch =@Branch   "
                                         End If
                                     End If
                                 End If
@@ -762,18 +762,18 @@ Partial Public Class frm143_NonSalaryTCS
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section "
                                         End If
                                     End If
                                 Else
@@ -782,18 +782,18 @@ Partial Public Class frm143_NonSalaryTCS
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & "  "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And Branch =@Branch  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & "  "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & "  "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And Branch =@Branch  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & "  "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "'   "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And Branch =@Branch   "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "'   "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And Branch =@Branch   "
                                         End If
                                     End If
 
@@ -803,36 +803,36 @@ Partial Public Class frm143_NonSalaryTCS
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And PANFlag =@PANFlag "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And PANFlag =@PANFlag "
                                         End If
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And Branch =@Branch And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And Branch =@Branch And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "' "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And Branch =@Branch "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "' "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And Branch =@Branch "
                                         End If
                                     End If
                                 End If
@@ -841,36 +841,36 @@ Partial Public Class frm143_NonSalaryTCS
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' "
                                         End If
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' And Branch =@Branch And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IfNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And IfNULL(PANFlag ,'')='' And Branch =@Branch And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' "
+                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' And Branch =@Branch "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' "
+                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' And Branch =@Branch "
                                         End If
                                     End If
                                 End If
@@ -881,36 +881,36 @@ Partial Public Class frm143_NonSalaryTCS
                                 If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And TDSSection=@Section And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And TDSSection=@Section "
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And TDSSection=@Section And Branch =@Branch And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "'  "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And TDSSection=@Section And Branch =@Branch  "
                                     End If
                                 End If
                             Case "Y", "N"
                                 If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And TDSSection=@Section And PANFlag =@PANFlag "
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "' ANd DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & "  "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And Branch =@Branch ANd DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & "  "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And Branch =@Branch  "
                                     End If
                                 End If
                             Case "Blank"
@@ -918,36 +918,36 @@ Partial Public Class frm143_NonSalaryTCS
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                                & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' "
+                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' "
                                         End If
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' And Branch =@Branch  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' And Branch =@Branch  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
+                                                              & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' And Branch =@Branch  "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
+                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' And Branch =@Branch  "
                                         End If
                                     End If
                                 End If
@@ -961,36 +961,36 @@ Partial Public Class frm143_NonSalaryTCS
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section "
                                         End If
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "'   And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And Branch =@Branch   And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "'   And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And Branch =@Branch   And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "'   "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And Branch =@Branch   "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "'   "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And Branch =@Branch   "
                                         End If
                                     End If
                                 End If
@@ -999,36 +999,36 @@ Partial Public Class frm143_NonSalaryTCS
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And PANFlag =@PANFlag "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' "
+                                                               & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And PANFlag =@PANFlag "
                                         End If
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & "  "
+                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And Branch =@Branch  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & "  "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & "  "
+                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And Branch =@Branch  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & "  "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'   "
+                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And Branch =@Branch   "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'   "
+                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And Branch =@Branch   "
                                         End If
                                     End If
                                 End If
@@ -1037,36 +1037,36 @@ Partial Public Class frm143_NonSalaryTCS
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And iFnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And iFnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' "
+                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' "
+                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' "
                                         End If
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' And Branch =@Branch And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' And Branch =@Branch And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' "
+                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' And Branch =@Branch "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' "
+                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' And Branch =@Branch "
                                         End If
                                     End If
                                 End If
@@ -1077,37 +1077,37 @@ Partial Public Class frm143_NonSalaryTCS
                                 If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' "
+                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section "
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "' And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And Branch =@Branch And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And Branch ='" & cboBranch.Text & "' "
+                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And Branch =@Branch "
                                     End If
                                 End If
                             Case "Y", "N"
                                 If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' "
+                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And PANFlag =@PANFlag "
                                     End If
 
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And Branch =@Branch  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
                                         strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And Branch =@Branch  "
                                     End If
                                 End If
                             Case "Blank"
@@ -1116,36 +1116,36 @@ Partial Public Class frm143_NonSalaryTCS
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' "
+                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' "
+                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' "
                                         End If
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'   And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' And Branch =@Branch   And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'   And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' And Branch =@Branch   And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If GalreRen_TDS.blnIsMySql = False Then
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'   "
+                                                            & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' And Branch =@Branch   "
                                         Else
                                             strSelectQuery1 = "Select " & strSelectQuery & " From " & strTableName & " Where " _
-                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Strings.Left(cboSection.Text, 4) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'   "
+                                                           & "AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' And Branch =@Branch   "
                                         End If
                                     End If
                                 End If
@@ -1168,7 +1168,26 @@ Partial Public Class frm143_NonSalaryTCS
 
         End If
         strSelectQuery1 = strSelectQuery1 & " Order By ID"
-        rsData = Connect.GetTable(strSelectQuery1)
+        ' The combo texts go to the query as parameters.
+        If GalreRen_TDS.blnIsMySql Then
+            Dim adp As New MySql.Data.MySqlClient.MySqlDataAdapter(strSelectQuery1, cnTPTDSMySql)
+            adp.SelectCommand.CommandTimeout = 200
+            adp.SelectCommand.Parameters.AddWithValue("@ReturnType", cboReturnType.Text)
+            adp.SelectCommand.Parameters.AddWithValue("@Quarter", cboQuarter.Text)
+            adp.SelectCommand.Parameters.AddWithValue("@Section", Strings.Left(cboSection.Text, 4))
+            adp.SelectCommand.Parameters.AddWithValue("@PANFlag", cboPANFlag.Text)
+            adp.SelectCommand.Parameters.AddWithValue("@Branch", cboBranch.Text)
+            adp.Fill(rsData)
+        Else
+            Dim adp As New SqlClient.SqlDataAdapter(strSelectQuery1, cnTPTDS)
+            adp.SelectCommand.CommandTimeout = 120
+            adp.SelectCommand.Parameters.AddWithValue("@ReturnType", cboReturnType.Text)
+            adp.SelectCommand.Parameters.AddWithValue("@Quarter", cboQuarter.Text)
+            adp.SelectCommand.Parameters.AddWithValue("@Section", Strings.Left(cboSection.Text, 4))
+            adp.SelectCommand.Parameters.AddWithValue("@PANFlag", cboPANFlag.Text)
+            adp.SelectCommand.Parameters.AddWithValue("@Branch", cboBranch.Text)
+            adp.Fill(rsData)
+        End If
         sprTransDetails_Sheet1.RowCount = rsData.Rows.Count
         sprTransDetails_Sheet1.DataSource = rsData
         For i As Integer = 0 To sprTransDetails_Sheet1.ColumnCount - 1

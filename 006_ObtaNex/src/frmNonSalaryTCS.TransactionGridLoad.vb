@@ -16,9 +16,6 @@ Partial Public Class frmNonSalaryTCS
         Dim strTransactionTable As String = ""
         Dim SQLstr As String = ""
         Dim dt As New DataTable
-        ' Quote-safe copies of the branch and section texts used in the queries below
-        Dim cboBranch As New FilterText(SqlText(Me.cboBranch.Text))
-        Dim cboSection As New FilterText(SqlText(Me.cboSection.Text))
         If Not blnIsMySql Then
             strTransactionTable = "[TDS_NonSalaryTCSTransaction_" & lblFY.Text & "]"
         Else
@@ -36,30 +33,30 @@ Partial Public Class frmNonSalaryTCS
                         Case "All", ""      'All Quarter All Section 
                             If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                 If cboDeducteeCode.SelectedIndex > 0 Then
-                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                 Else
-                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' "
+                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType "
                                 End If
                             Else
                                 If cboDeducteeCode.SelectedIndex > 0 Then
-                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " And Branch ='" & cboBranch.Text & "' "
+                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " And Branch =@Branch "
                                 Else
-                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "' "
+                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And Branch =@Branch "
                                 End If
 
                             End If
                         Case "Y", "N"     'All Quarter and PAN FLag="Y"
                             If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                 If cboDeducteeCode.SelectedIndex > 0 Then
-                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode = " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And PANFlag =@PANFlag And DeducteeCode = " & cboDeducteeCode.SelectedIndex.ToString & " "
                                 Else
-                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' "
+                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And PANFlag =@PANFlag "
                                 End If
                             Else
                                 If cboDeducteeCode.SelectedIndex > 0 Then
-                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And PANFlag =@PANFlag And Branch =@Branch And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                 Else
-                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And PANFlag =@PANFlag And Branch =@Branch  "
                                 End If
                             End If
 
@@ -67,31 +64,31 @@ Partial Public Class frmNonSalaryTCS
                             If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     If Not blnIsMySql Then
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And ISNULL(PANFlag,'') ='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And ISNULL(PANFlag,'') ='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And IFNULL(PANFlag,'') ='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And IFNULL(PANFlag,'') ='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                     End If
 
                                 Else
                                     If Not blnIsMySql Then
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And ISNULL(PANFlag,'') ='' "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And ISNULL(PANFlag,'') ='' "
                                     Else
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And IFNULL(PANFlag,'') ='' "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And IFNULL(PANFlag,'') ='' "
                                     End If
 
                                 End If
                             Else
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     If Not blnIsMySql Then
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And ISNULL(PANFlag,'') ='' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And ISNULL(PANFlag,'') ='' And Branch =@Branch  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And IFNULL(PANFlag,'') ='' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And IFNULL(PANFlag,'') ='' And Branch =@Branch  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     End If
                                 Else
                                     If Not blnIsMySql Then
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And ISNULL(PANFlag,'') ='' And Branch ='" & cboBranch.Text & "'   "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And ISNULL(PANFlag,'') ='' And Branch =@Branch   "
                                     Else
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And IFNULL(PANFlag,'') ='' And Branch ='" & cboBranch.Text & "'   "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And IFNULL(PANFlag,'') ='' And Branch =@Branch   "
                                     End If
 
                                 End If
@@ -102,31 +99,31 @@ Partial Public Class frmNonSalaryTCS
                         Case "All", ""      'Defined Quarter and All Section 
                             If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                 If cboDeducteeCode.SelectedIndex > 0 Then
-                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                 Else
-                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "'  "
+                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType  "
                                 End If
 
                             Else
                                 If cboDeducteeCode.SelectedIndex > 0 Then
-                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And Branch =@Branch And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                 Else
-                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And Branch =@Branch  "
                                 End If
                             End If
 
                         Case "Y", "N"     'Defined Quarter and PAN FLag="Y"
                             If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                 If cboDeducteeCode.SelectedIndex > 0 Then
-                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And PANFlag =@PANFlag And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                 Else
-                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "'  "
+                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And PANFlag =@PANFlag  "
                                 End If
                             Else
                                 If cboDeducteeCode.SelectedIndex > 0 Then
-                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "'  And Branch ='" & cboBranch.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And PANFlag =@PANFlag  And Branch =@Branch And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                 Else
-                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "'  And Branch ='" & cboBranch.Text & "'  "
+                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And PANFlag =@PANFlag  And Branch =@Branch  "
                                 End If
                             End If
 
@@ -134,29 +131,29 @@ Partial Public Class frmNonSalaryTCS
                             If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     If Not blnIsMySql Then
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And ISNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And IFNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                     End If
                                 Else
                                     If Not blnIsMySql Then
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And ISNULL(PANFlag ,'')='' "
                                     Else
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And IFNULL(PANFlag ,'')='' "
                                     End If
                                 End If
                             Else
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     If Not blnIsMySql Then
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And ISNULL(PANFlag ,'')='' And Branch =@Branch  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And IFNULL(PANFlag ,'')='' And Branch =@Branch  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     End If
                                 Else
                                     If Not blnIsMySql Then
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And ISNULL(PANFlag ,'')='' And Branch =@Branch  "
                                     Else
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And IFNULL(PANFlag ,'')='' And Branch =@Branch  "
                                     End If
                                 End If
                             End If
@@ -169,15 +166,15 @@ Partial Public Class frmNonSalaryTCS
                         Case "All", ""      'All Quarter and  defined Section 
                             If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                 If cboDeducteeCode.SelectedIndex > 0 Then
-                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And TDSSection=@Section And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                 Else
-                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' "
+                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And TDSSection=@Section "
                                 End If
                             Else
                                 If cboDeducteeCode.SelectedIndex > 0 Then
-                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And Branch ='" & cboBranch.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & "  "
+                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And TDSSection=@Section And Branch =@Branch And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & "  "
                                 Else
-                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And Branch ='" & cboBranch.Text & "'   "
+                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And TDSSection=@Section And Branch =@Branch   "
                                 End If
 
                             End If
@@ -185,15 +182,15 @@ Partial Public Class frmNonSalaryTCS
                         Case "Y", "N"     'All Quarter and Defined Section and PAN FLag="Y"
                             If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                 If cboDeducteeCode.SelectedIndex > 0 Then
-                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                 Else
-                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And PANFlag ='" & cboPANFlag.Text & "' "
+                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And TDSSection=@Section And PANFlag =@PANFlag "
                                 End If
                             Else
                                 If cboDeducteeCode.SelectedIndex > 0 Then
-                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And Branch =@Branch  And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
                                 Else
-                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And Branch =@Branch  "
                                 End If
                             End If
 
@@ -202,29 +199,29 @@ Partial Public Class frmNonSalaryTCS
                             If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     If Not blnIsMySql Then
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And ISNULL(PANFlag ,'')=''  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')=''  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And IFNULL(PANFlag ,'')=''  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')=''  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     End If
                                 Else
                                     If Not blnIsMySql Then
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And ISNULL(PANFlag ,'')='' "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' "
                                     Else
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And IFNULL(PANFlag ,'')='' "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' "
                                     End If
                                 End If
                             Else
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     If Not blnIsMySql Then
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' And Branch =@Branch  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' And Branch =@Branch  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     End If
                                 Else
                                     If Not blnIsMySql Then
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' And Branch =@Branch  "
                                     Else
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ReturnType=@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' And Branch =@Branch  "
                                     End If
                                 End If
                             End If
@@ -234,30 +231,30 @@ Partial Public Class frmNonSalaryTCS
                         Case "All", ""      'Defined Quarter and  defined Section 
                             If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                 If cboDeducteeCode.SelectedIndex > 0 Then
-                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                 Else
-                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' "
+                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section "
                                 End If
                             Else
                                 If cboDeducteeCode.SelectedIndex > 0 Then
-                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And Branch =@Branch  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                 Else
-                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And Branch ='" & cboBranch.Text & "'  "
+                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And Branch =@Branch  "
                                 End If
                             End If
 
                         Case "Y", "N"     'Defined Quarter and Defined Section and PAN FLag="Y"
                             If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                 If cboDeducteeCode.SelectedIndex > 0 Then
-                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                 Else
-                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And PANFlag ='" & cboPANFlag.Text & "' "
+                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And PANFlag =@PANFlag "
                                 End If
                             Else
                                 If cboDeducteeCode.SelectedIndex > 0 Then
-                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & "  "
+                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And Branch =@Branch And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & "  "
                                 Else
-                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                    SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And Branch =@Branch  "
                                 End If
                             End If
 
@@ -265,29 +262,29 @@ Partial Public Class frmNonSalaryTCS
                             If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     If Not blnIsMySql Then
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And ISNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And IFNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                     End If
                                 Else
                                     If Not blnIsMySql Then
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "'" & " And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And ISNULL(PANFlag ,'')='' "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' "
                                     Else
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "'" & " And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And IFNULL(PANFlag ,'')='' "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' "
                                     End If
                                 End If
                             Else
                                 If cboDeducteeCode.SelectedIndex > 0 Then
                                     If Not blnIsMySql Then
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "'" & " And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' And Branch =@Branch And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "'" & " And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' And Branch =@Branch And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     End If
                                 Else
                                     If Not blnIsMySql Then
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "'" & " And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' And Branch =@Branch "
                                     Else
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "'" & " And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' And Branch =@Branch "
                                     End If
                                 End If
                             End If
@@ -305,30 +302,30 @@ Partial Public Class frmNonSalaryTCS
                                 If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType "
                                         End If
 
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And Branch =@Branch And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And Branch =@Branch And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "' "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And Branch =@Branch "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "' "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And Branch =@Branch "
                                         End If
                                     End If
                                 End If
@@ -336,29 +333,29 @@ Partial Public Class frmNonSalaryTCS
                                 If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And PANFlag =@PANFlag And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And PANFlag =@PANFlag And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And PANFlag =@PANFlag "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And PANFlag =@PANFlag "
                                         End If
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And PANFlag =@PANFlag And Branch =@Branch  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And PANFlag =@PANFlag And Branch =@Branch  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And PANFlag =@PANFlag And Branch =@Branch  "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And PANFlag =@PANFlag And Branch =@Branch  "
                                         End If
                                     End If
 
@@ -368,30 +365,30 @@ Partial Public Class frmNonSalaryTCS
                                 If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And ISNULL(PANFlag ,'')='' And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And IFNULL(PANFlag ,'')='' And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And ISNULL(PANFlag ,'')='' "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And IFNULL(PANFlag ,'')='' "
                                         End If
 
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And ISNULL(PANFlag ,'')='' And Branch =@Branch  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And IFNULL(PANFlag ,'')='' And Branch =@Branch  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'   "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And ISNULL(PANFlag ,'')='' And Branch =@Branch   "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And IfNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'   "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And IfNULL(PANFlag ,'')='' And Branch =@Branch   "
                                         End If
                                     End If
                                 End If
@@ -401,30 +398,30 @@ Partial Public Class frmNonSalaryTCS
                             Case "All", ""      'All Quarter All Section 
                                 If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                     If cboDeducteeCode.SelectedIndex > 0 Then
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType "
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And Branch =@Branch And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And Branch =@Branch  "
                                     End If
                                 End If
 
                             Case "Y", "N"     'All Quarter and PAN FLag="Y"
                                 If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                     If cboDeducteeCode.SelectedIndex > 0 Then
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And PANFlag =@PANFlag And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And PANFlag =@PANFlag "
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And PANFlag =@PANFlag And Branch =@Branch  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And PANFlag =@PANFlag And Branch =@Branch  "
                                     End If
                                 End If
 
@@ -432,30 +429,30 @@ Partial Public Class frmNonSalaryTCS
                                 If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And DeducteeCode = " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And ISNULL(PANFlag ,'')='' And DeducteeCode = " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' And DeducteeCode = " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And IFNULL(PANFlag ,'')='' And DeducteeCode = " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And ISNULL(PANFlag ,'')='' "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And IFNULL(PANFlag ,'')='' "
                                         End If
 
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And ISNULL(PANFlag ,'')='' And Branch =@Branch And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And IFNULL(PANFlag ,'')='' And Branch =@Branch And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And ISNULL(PANFlag ,'')='' And Branch =@Branch  "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And IFNULL(PANFlag ,'')='' And Branch =@Branch  "
                                         End If
                                     End If
                                 End If
@@ -472,29 +469,29 @@ Partial Public Class frmNonSalaryTCS
                                 If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And DeducteeCode = " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And DeducteeCode = " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And DeducteeCode = " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And DeducteeCode = " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType "
                                         End If
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And Branch =@Branch  And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And Branch =@Branch  And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And Branch =@Branch  "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And Branch =@Branch  "
                                         End If
                                     End If
                                 End If
@@ -503,29 +500,29 @@ Partial Public Class frmNonSalaryTCS
                                 If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And PANFlag =@PANFlag And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And PANFlag =@PANFlag And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And PANFlag =@PANFlag "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And PANFlag =@PANFlag "
                                         End If
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And PANFlag =@PANFlag And Branch =@Branch  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And PANFlag =@PANFlag And Branch =@Branch  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'   "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And PANFlag =@PANFlag And Branch =@Branch   "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'   "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And PANFlag =@PANFlag And Branch =@Branch   "
                                         End If
                                     End If
                                 End If
@@ -534,31 +531,31 @@ Partial Public Class frmNonSalaryTCS
                                 If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And ISNULL(PANFlag ,'')='' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And IFNULL(PANFlag ,'')='' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
 
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And ISNULL(PANFlag ,'')='' "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And IFNULL(PANFlag ,'')='' "
                                         End If
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
 
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And ISNULL(PANFlag ,'')='' And Branch =@Branch  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And IFNULL(PANFlag ,'')='' And Branch =@Branch  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And ISNULL(PANFlag ,'')='' And Branch =@Branch  "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And  ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And IFNULL(PANFlag ,'')='' And Branch =@Branch  "
                                         End If
                                     End If
                                 End If
@@ -568,30 +565,30 @@ Partial Public Class frmNonSalaryTCS
                             Case "All", ""      'Defined Quarter and All Section 
                                 If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                     If cboDeducteeCode.SelectedIndex > 0 Then
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType "
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And Branch =@Branch  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And Branch ='" & cboBranch.Text & "'   "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And Branch =@Branch   "
                                     End If
                                 End If
 
                             Case "Y", "N"     'Defined Quarter and PAN FLag="Y"
                                 If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                     If cboDeducteeCode.SelectedIndex > 0 Then
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And PANFlag =@PANFlag And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And PANFlag =@PANFlag "
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'    And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And PANFlag =@PANFlag And Branch =@Branch    And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'    "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And PANFlag =@PANFlag And Branch =@Branch    "
                                     End If
                                 End If
 
@@ -599,29 +596,29 @@ Partial Public Class frmNonSalaryTCS
                                 If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & ""
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And ISNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & ""
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & ""
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And IFNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & ""
                                         End If
                                     Else
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And ISNULL(PANFlag ,'')='' "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And IFNULL(PANFlag ,'')='' "
                                         End If
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & "  "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And ISNULL(PANFlag ,'')='' And Branch =@Branch And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & "  "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & "  "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And IFNULL(PANFlag ,'')='' And Branch =@Branch And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & "  "
                                         End If
                                     Else
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'   "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And ISNULL(PANFlag ,'')='' And Branch =@Branch   "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'   "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And IFNULL(PANFlag ,'')='' And Branch =@Branch   "
                                         End If
                                     End If
                                 End If
@@ -638,29 +635,29 @@ Partial Public Class frmNonSalaryTCS
                                 If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section "
                                         End If
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & "  "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And Branch =@Branch  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & "  "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & "  "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And Branch =@Branch  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & "  "
                                         End If
                                     Else
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And Branch ='" & cboBranch.Text & "'   "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And Branch =@Branch   "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And Branch ='" & cboBranch.Text & "'   "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And Branch =@Branch   "
                                         End If
 
                                     End If
@@ -670,29 +667,29 @@ Partial Public Class frmNonSalaryTCS
                                 If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And PANFlag ='" & cboPANFlag.Text & "' "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And PANFlag =@PANFlag "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And PANFlag ='" & cboPANFlag.Text & "' "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And PANFlag =@PANFlag "
                                         End If
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And Branch =@Branch And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And Branch =@Branch And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "' "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And Branch =@Branch "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "' "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And Branch =@Branch "
                                         End If
                                     End If
 
@@ -702,29 +699,29 @@ Partial Public Class frmNonSalaryTCS
                                 If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And ISNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And IFNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And ISNULL(PANFlag ,'')='' "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And IFNULL(PANFlag ,'')='' "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' "
                                         End If
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' And Branch =@Branch And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And IfNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And IfNULL(PANFlag ,'')='' And Branch =@Branch And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "'" & " And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' And Branch =@Branch "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "'" & " And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And ReturnType=@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' And Branch =@Branch "
                                         End If
                                     End If
                                 End If
@@ -734,15 +731,15 @@ Partial Public Class frmNonSalaryTCS
                             Case "All", ""      'All Quarter and  defined Section 
                                 If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                     If cboDeducteeCode.SelectedIndex > 0 Then
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And TDSSection=@Section And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And TDSSection=@Section "
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And Branch ='" & cboBranch.Text & "' And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And TDSSection=@Section And Branch =@Branch And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And Branch ='" & cboBranch.Text & "'  "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And TDSSection=@Section And Branch =@Branch  "
                                     End If
                                 End If
 
@@ -750,15 +747,15 @@ Partial Public Class frmNonSalaryTCS
                             Case "Y", "N"     'All Quarter and Defined Section and PAN FLag="Y"
                                 If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                     If cboDeducteeCode.SelectedIndex > 0 Then
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And PANFlag ='" & cboPANFlag.Text & "' "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And TDSSection=@Section And PANFlag =@PANFlag "
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "' ANd DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & "  "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And Branch =@Branch ANd DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & "  "
                                     Else
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And Branch =@Branch  "
                                     End If
                                 End If
 
@@ -766,30 +763,30 @@ Partial Public Class frmNonSalaryTCS
                                 If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And ISNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And IFNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And ISNULL(PANFlag ,'')='' "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And IFNULL(PANFlag ,'')='' "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' "
                                         End If
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
 
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' And Branch =@Branch  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' And Branch =@Branch  And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' And Branch =@Branch  "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'  "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And ReturnType=@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' And Branch =@Branch  "
                                         End If
                                     End If
                                 End If
@@ -804,29 +801,29 @@ Partial Public Class frmNonSalaryTCS
                                 If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section "
                                         End If
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And Branch ='" & cboBranch.Text & "'   And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And Branch =@Branch   And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And Branch ='" & cboBranch.Text & "'   And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And Branch =@Branch   And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And Branch ='" & cboBranch.Text & "'   "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And Branch =@Branch   "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And Branch ='" & cboBranch.Text & "'   "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And Branch =@Branch   "
                                         End If
                                     End If
                                 End If
@@ -835,29 +832,29 @@ Partial Public Class frmNonSalaryTCS
                                 If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And PANFlag ='" & cboPANFlag.Text & "' "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And PANFlag =@PANFlag "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And PANFlag ='" & cboPANFlag.Text & "' "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And PANFlag =@PANFlag "
                                         End If
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & "  "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And Branch =@Branch  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & "  "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & "  "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And Branch =@Branch  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & "  "
                                         End If
                                     Else
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'   "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And Branch =@Branch   "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'   "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And Branch =@Branch   "
                                         End If
                                     End If
                                 End If
@@ -866,29 +863,29 @@ Partial Public Class frmNonSalaryTCS
                                 If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And ISNULL(PANFlag ,'')='' And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And iFnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And IFNULL(PANFlag ,'')='' And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And iFnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And ISNULL(PANFlag ,'')='' "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And IFNULL(PANFlag ,'')='' "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' "
                                         End If
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' And Branch =@Branch And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' And Branch =@Branch And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And isnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' And Branch =@Branch "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "' "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And ifnull(TagedChallanID,0) =0  And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' And Branch =@Branch "
                                         End If
                                     End If
                                 End If
@@ -898,30 +895,30 @@ Partial Public Class frmNonSalaryTCS
                             Case "All", ""      'Defined Quarter and  defined Section 
                                 If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                     If cboDeducteeCode.SelectedIndex > 0 Then
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section "
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And Branch ='" & cboBranch.Text & "' And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And Branch =@Branch And DeducteeCode =" & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And Branch ='" & cboBranch.Text & "' "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And Branch =@Branch "
                                     End If
                                 End If
 
                             Case "Y", "N"     'Defined Quarter and Defined Section and PAN FLag="Y"
                                 If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                     If cboDeducteeCode.SelectedIndex > 0 Then
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And PANFlag ='" & cboPANFlag.Text & "' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And PANFlag ='" & cboPANFlag.Text & "' "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And PANFlag =@PANFlag "
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And Branch =@Branch  And DeducteeCode= " & cboDeducteeCode.SelectedIndex.ToString & " "
                                     Else
-                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And PANFlag ='" & cboPANFlag.Text & "' And Branch ='" & cboBranch.Text & "'  "
+                                        SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And PANFlag =@PANFlag And Branch =@Branch  "
                                     End If
                                 End If
 
@@ -929,29 +926,29 @@ Partial Public Class frmNonSalaryTCS
                                 If cboBranch.Text = "" Or cboBranch.Text = "All" Then
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And ISNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And IFNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And ISNULL(PANFlag ,'')='' "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And IFNULL(PANFlag ,'')='' "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' "
                                         End If
                                     End If
                                 Else
                                     If cboDeducteeCode.SelectedIndex > 0 Then
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'   And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' And Branch =@Branch   And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'   And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' And Branch =@Branch   And DeducteeCode=" & cboDeducteeCode.SelectedIndex.ToString & " "
                                         End If
                                     Else
                                         If Not blnIsMySql Then
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And ISNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'   "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And ISNULL(PANFlag ,'')='' And Branch =@Branch   "
                                         Else
-                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter='" & cboQuarter.Text & "'  And ReturnType ='" & cboReturnType.Text & "' And TDSSection='" & Microsoft.VisualBasic.Left(cboSection.Text, 3) & "' And IFNULL(PANFlag ,'')='' And Branch ='" & cboBranch.Text & "'   "
+                                            SQLstr = "Select " & strSelectFields & " From " & strTransactionTable & " Where AssesseeNo=" & lblAssesseeNo.Text & " And TagedChallanID =" & sprChallan_Sheet1.Cells(Val(cboChallanID.Text) - 1, 1).Text & " And Quarter=@Quarter  And ReturnType =@ReturnType And TDSSection=@Section And IFNULL(PANFlag ,'')='' And Branch =@Branch   "
                                         End If
                                     End If
                                 End If
@@ -972,7 +969,26 @@ Partial Public Class frmNonSalaryTCS
             End If
         End If
         SQLstr = SQLstr & " Order By ID"
-        dt = Connect.GetTable(SQLstr)
+        ' The combo texts go to the query as parameters.
+        If blnIsMySql Then
+            Dim adp As New MySql.Data.MySqlClient.MySqlDataAdapter(SQLstr, cnTPTDSMySql)
+            adp.SelectCommand.CommandTimeout = 200
+            adp.SelectCommand.Parameters.AddWithValue("@ReturnType", cboReturnType.Text)
+            adp.SelectCommand.Parameters.AddWithValue("@Quarter", cboQuarter.Text)
+            adp.SelectCommand.Parameters.AddWithValue("@Section", Microsoft.VisualBasic.Left(cboSection.Text, 3))
+            adp.SelectCommand.Parameters.AddWithValue("@PANFlag", cboPANFlag.Text)
+            adp.SelectCommand.Parameters.AddWithValue("@Branch", cboBranch.Text)
+            adp.Fill(dt)
+        Else
+            Dim adp As New SqlClient.SqlDataAdapter(SQLstr, cnTPTDS)
+            adp.SelectCommand.CommandTimeout = 120
+            adp.SelectCommand.Parameters.AddWithValue("@ReturnType", cboReturnType.Text)
+            adp.SelectCommand.Parameters.AddWithValue("@Quarter", cboQuarter.Text)
+            adp.SelectCommand.Parameters.AddWithValue("@Section", Microsoft.VisualBasic.Left(cboSection.Text, 3))
+            adp.SelectCommand.Parameters.AddWithValue("@PANFlag", cboPANFlag.Text)
+            adp.SelectCommand.Parameters.AddWithValue("@Branch", cboBranch.Text)
+            adp.Fill(dt)
+        End If
         sprTransDetails_Sheet1.RowCount = dt.Rows.Count
         sprTransDetails_Sheet1.DataSource = dt
         For i = 0 To sprTransDetails_Sheet1.ColumnCount - 1
@@ -1015,12 +1031,4 @@ PROC_ERR:
         MsgBox("Error at frmNonSalaryTCS : LoadAllTransaction " & vbCrLf & Err.Description, MsgBoxStyle.Information)
         Resume PROC_EXIT
     End Sub
-
-    Private Class FilterText
-        Public ReadOnly Text As String
-
-        Public Sub New(ByVal strText As String)
-            Text = strText
-        End Sub
-    End Class
 End Class

@@ -30,6 +30,39 @@ Public Class Form143Tests
         Deductor.CloseChildren()
     End Sub
 
+    ' A row saved under a branch typed with an apostrophe is listed again under that branch.
+    <Fact>
+    Public Sub RowOfABranchNamedWithAnApostrophe_IsListed()
+        Dim no = Deductor.Selected()
+        Try
+            Sql("Delete From " & Table & " Where AssesseeNo=" & no)
+        Catch
+        End Try
+        Ui.Messages.Clear()
+        Dim listed = Ui.Run(Function()
+                                Click(Ctl(Of Label)(DefaultForm("frmAssesseeIndex"), "lbl27EQ1"))
+                                Dim f = Deductor.Child("frm143_NonSalaryTCS")
+                                Ctl(Of ComboBox)(f, "cboBranch").Text = "ST. JOHN'S ROAD"
+                                Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprEntry_Sheet1")
+                                sheet.Cells(2, 1).Value = "BUYER ONE"
+                                sheet.Cells(4, 5).Value = "AAAPB1234B"
+                                sheet.Cells(0, 1).Value = "10/06/2026"
+                                sheet.Cells(1, 1).Value = "10/06/2026"
+                                sheet.Cells(3, 1).Value = "1068"
+                                sheet.Cells(5, 7).Value = "1068"
+                                sheet.Cells(4, 1).Value = "Y"
+                                sheet.Cells(5, 1).Value = 100000
+                                sheet.Cells(3, 3).Value = 2000
+                                sheet.Cells(0, 5).Value = 2000
+                                Ctl(Of Button)(f, "btnF5").PerformClick()
+                                Dim list = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprTransDetails_Sheet1")
+                                Return Enumerable.Range(0, list.RowCount).Any(Function(r) list.Cells(r, 2).Text = "BUYER ONE")
+                            End Function)
+        Assert.True(listed, String.Join(" | ", Ui.Messages))
+        Assert.Empty(Ui.Messages)
+        Deductor.CloseChildren()
+    End Sub
+
     ' A challan prepared for all records is a Form 143 challan: the form's challan list and the
     ' challan report show it, and Load All Quarter Challan loads it and not a Form 140 challan.
     <Fact>
