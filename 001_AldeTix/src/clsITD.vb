@@ -237,8 +237,9 @@ Partial Public Class clsITD
                 Dim pageContent As String =
               driverChallan.getInnerTextbyXpath("//*[@id='maincontentid']/app-dashboard/app-e-pay-tax-dashboard/div[1]/div[1]/div[3]/div")
 
-                Do Until pageContent IsNot Nothing
+                Do Until pageContent IsNot Nothing OrElse driverChallan.sessionchecker()
                     Application.DoEvents()
+                    pageContent = driverChallan.getInnerTextbyXpath("//*[@id='maincontentid']/app-dashboard/app-e-pay-tax-dashboard/div[1]/div[1]/div[3]/div")
                 Loop
 
                 strChallns.AppendLine(pageContent)
