@@ -425,9 +425,9 @@ L1:
                     objITD.loginITD("24QChallan", frmAssesseeIndex.txtTAN.Text, frmAssesseeIndex.txtDeductorEfilingOtherFormPassword.Text, lblFY.Text, strChallanDetail)
                     Exit Sub
                 End If
-                ' Requests the challan status file for the TAN from a fixed start date up to
-                ' today.
-                Dim TCSResult As TPITTDSTools.TxnResp = Await TaxProUtility.DownloadCSI(frmAssesseeIndex.txtTAN.Text, ITAToken, frmAssesseeIndex.txtTAN.Text, "2026-04-01", Date.Today.ToString("yyyy-MM-dd"))
+                ' Requests the challan status file for the TAN from 1 April of the form's FY up
+                ' to today.
+                Dim TCSResult As TPITTDSTools.TxnResp = Await TaxProUtility.DownloadCSI(frmAssesseeIndex.txtTAN.Text, ITAToken, frmAssesseeIndex.txtTAN.Text, Strings.Left(lblFY.Text, 4) & "-04-01", Date.Today.ToString("yyyy-MM-dd"))
                 If TCSResult.IsSuccess = True Then
                     Dim csiPath As New SaveFileDialog
                     csiPath.Filter = "Challan Files|*.csi|All Files|*.*"

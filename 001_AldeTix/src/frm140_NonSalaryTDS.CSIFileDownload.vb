@@ -43,9 +43,9 @@ Partial Public Class frm140_NonSalaryTDS
                 ' with a busy cursor while choosing where to save.
                 Me.Cursor = Cursors.Default
                 If String.IsNullOrEmpty(ITAToken) = False Then
-                    ' The status file covers a fixed start date through today, and the TAN is
+                    ' The status file covers 1 April of the form's FY through today, and the TAN is
                     ' passed both as login ID and as the deductor whose challans are fetched.
-                    Dim objRes As TxnResp = Await GalreRen_TDS.GalreRenUtility.DownloadCSI(frmAssesseeIndex.txtTAN.Text, ITAToken, frmAssesseeIndex.txtTAN.Text, "2026-04-01", Today.ToString("yyyy-MM-dd"))
+                    Dim objRes As TxnResp = Await GalreRen_TDS.GalreRenUtility.DownloadCSI(frmAssesseeIndex.txtTAN.Text, ITAToken, frmAssesseeIndex.txtTAN.Text, Strings.Left(lblFY.Text, 4) & "-04-01", Today.ToString("yyyy-MM-dd"))
                     If objRes.IsSuccess Then
                         Dim objSavefile As New SaveFileDialog
                         objSavefile.Filter = "Challan Files|*.csi|All Files|*.*"

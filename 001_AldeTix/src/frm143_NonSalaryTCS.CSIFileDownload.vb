@@ -39,8 +39,8 @@ Partial Public Class frm143_NonSalaryTCS
                     ObjclsITD.loginITD("26QChallan", frmAssesseeIndex.txtTAN.Text, frmAssesseeIndex.txtDeductorEfilingOtherFormPassword.Text, Me.lblFY.Text, ChallanStartDate)
                     ' ---------------- Old technique  -----------------------
                 Else
-                    ' The download covers a fixed start date up to today, both as yyyy-MM-dd.
-                    Dim resc As TxnResp = Await TaxProUtility.DownloadCSI(frmAssesseeIndex.txtTAN.Text, ITAToken, frmAssesseeIndex.txtTAN.Text, "2026-04-01", DateTime.Today.ToString("yyyy-MM-dd"))
+                    ' The download covers 1 April of the form's financial year up to today, both as yyyy-MM-dd.
+                    Dim resc As TxnResp = Await TaxProUtility.DownloadCSI(frmAssesseeIndex.txtTAN.Text, ITAToken, frmAssesseeIndex.txtTAN.Text, Strings.Left(lblFY.Text, 4) & "-04-01", DateTime.Today.ToString("yyyy-MM-dd"))
                     If resc.IsSuccess Then
 
                         Dim sfd As New SaveFileDialog()

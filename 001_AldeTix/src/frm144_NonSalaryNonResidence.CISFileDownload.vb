@@ -23,9 +23,9 @@ Partial Public Class frm144_NonSalaryNonResidence
                 ' A null or empty token switches to the portal login built from the entered
                 ' challans.
                 If Not String.IsNullOrEmpty(ITAToken) Then
-                    ' Requests challans from the fixed start 2026-04-01 up to today, so the range
-                    ' grows each day the download is run.
-                    Dim respCSI As TxnResp = Await TaxProUtility.DownloadCSI(frmAssesseeIndex.txtTAN.Text, ITAToken, frmAssesseeIndex.txtTAN.Text, "2026-04-01", Date.Today.ToString("yyyy-MM-dd"))
+                    ' Requests challans from 1 April of the form's financial year up to today, so
+                    ' the range grows each day the download is run.
+                    Dim respCSI As TxnResp = Await TaxProUtility.DownloadCSI(frmAssesseeIndex.txtTAN.Text, ITAToken, frmAssesseeIndex.txtTAN.Text, Strings.Left(lblFY.Text, 4) & "-04-01", Date.Today.ToString("yyyy-MM-dd"))
                     If respCSI.IsSuccess = True Then
                         Dim saveFileDialog As New SaveFileDialog
                         saveFileDialog.Filter = "Challan Files|*.csi|All Files|*.*"
