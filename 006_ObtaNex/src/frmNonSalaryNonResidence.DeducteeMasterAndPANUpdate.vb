@@ -406,8 +406,8 @@ End Sub
                         ' PAN and status are copied by exact name match against 27Q master rows of
                         ' the same assessee. Transactions whose name has no master entry keep
                         ' their current values.
-                        strSQL = "Update " & tableName & " Set " & tableName & ".PAN =" & Deductee & ".PAN ," & tableName & ".DeducteeStatus=" & Deductee & ".Status  " _
-                                   & "From " & Deductee & " Where " & tableName & ".DeducteeName = " & Deductee & ".DeducteeName   and " & tableName & ".AssesseeNo = " & Deductee & ".AssesseeNo   And " & Deductee & ".FormNo ='27Q'   And " & tableName & ".AssesseeNo =" & Val(lblAssesseeNo.Text) & " And " & tableName & ".ID IN(" & strRecord & ")"
+                        strSQL = "Update " & tableName & If(blnIsMySql, ", " & Deductee, "") & " Set " & tableName & ".PAN =" & Deductee & ".PAN ," & tableName & ".DeducteeStatus=" & Deductee & ".Status  " _
+                                   & If(blnIsMySql, "", "From " & Deductee) & " Where " & tableName & ".DeducteeName = " & Deductee & ".DeducteeName   and " & tableName & ".AssesseeNo = " & Deductee & ".AssesseeNo   And " & Deductee & ".FormNo ='27Q'   And " & tableName & ".AssesseeNo =" & Val(lblAssesseeNo.Text) & " And " & tableName & ".ID IN(" & strRecord & ")"
 
                         Connect.RunSql(strSQL)
                     End If
@@ -484,8 +484,8 @@ End Sub
                     End If
 
                     Dim Deductee As String = "TDS_DeducteeDetails"
-                    strSQL = "Update " & tableName & " Set " & tableName & ".PAN =" & Deductee & ".PAN ," & tableName & ".DeducteeStatus=" & Deductee & ".Status  " _
-                               & "From " & Deductee & " Where " & tableName & ".DeducteeName = " & Deductee & ".DeducteeName   and " & tableName & ".AssesseeNo = " & Deductee & ".AssesseeNo   And " & Deductee & ".FormNo ='27Q'   And " & tableName & ".AssesseeNo =" & Val(lblAssesseeNo.Text) & " And " & tableName & ".ID IN(" & strRecord & ")"
+                    strSQL = "Update " & tableName & If(blnIsMySql, ", " & Deductee, "") & " Set " & tableName & ".PAN =" & Deductee & ".PAN ," & tableName & ".DeducteeStatus=" & Deductee & ".Status  " _
+                               & If(blnIsMySql, "", "From " & Deductee) & " Where " & tableName & ".DeducteeName = " & Deductee & ".DeducteeName   and " & tableName & ".AssesseeNo = " & Deductee & ".AssesseeNo   And " & Deductee & ".FormNo ='27Q'   And " & tableName & ".AssesseeNo =" & Val(lblAssesseeNo.Text) & " And " & tableName & ".ID IN(" & strRecord & ")"
                     Connect.RunSql(strSQL)
                 End If
             End If

@@ -359,4 +359,34 @@ Public Class NonResidentAndTcsTests
         Assert.Empty(Ui.Messages)
         Ui.Run(Sub() f.Close())
     End Sub
+
+    ' A 27Q payee whose PAN was typed wrongly takes the PAN kept for the name in the deductee
+    ' master (MySQL too).
+    <Fact>
+    Public Sub Form27Q_PANAndStatusUpdatedFromDeducteeMaster()
+        Dim no = NewAssessee()
+        Ui.Messages.Clear()
+        Ui.Run(Sub() Click(List(), "lbl27Q1_Click"))
+        Dim f = OpenForm("frmNonSalaryNonResidence")
+        Dim fy = Ui.Run(Function() Field(Of Control)(f, "lblFY").Text)
+        Ui.Run(Sub()
+                   Click(f, "picMaster_Click")
+                   Field(Of Control)(f, "txtName").Text = "OVERSEAS AGENT"
+                   Field(Of Control)(f, "txtDeducteePAN").Text = "AAACO5678O"
+                   Field(Of ComboBox)(f, "cboDeducteeStatus").SelectedIndex = 0
+                   Click(f, "btnSaveDeductee_Click")
+                   Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprEntry_Sheet1")
+                   sheet.Cells(2, 1).Value = "OVERSEAS AGENT"
+                   sheet.Cells(0, 1).Value = "20/06/" & fy.Substring(0, 4)
+                   sheet.Cells(1, 1).Value = "20/06/" & fy.Substring(0, 4)
+                   sheet.Cells(3, 1).Value = "Royalty"
+                   sheet.Cells(3, 5).Value = "AAACO1111O"
+                   sheet.Cells(5, 1).Value = 80000
+                   Click(f, "btnF5_Click")
+                   Click(f, "btnF6_Click")
+                   Click(f, "UpdatePANForToolStripMenuItem_Click")
+               End Sub)
+        Assert.Equal("AAACO5678O", CStr(Sql("Select PAN From `TDS_NonResidentTDSTransaction_" & fy & "` Where AssesseeNo=" & no & " And DeducteeName='OVERSEAS AGENT'")))
+        Ui.Run(Sub() f.Close())
+    End Sub
 End Class
