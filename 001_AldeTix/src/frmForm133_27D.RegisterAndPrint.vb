@@ -327,7 +327,7 @@ ErrPart:
         Report.SetCrText(Report.ReportToView, "txtCITAddress", txtCITAddress.Text)
         Report.SetCrText(Report.ReportToView, "txtCITCity", txtCITCity.Text)
         Report.SetCrText(Report.ReportToView, "txtCITPin", txtCITPin.Text)
-        Report.SetCrText(Report.ReportToView, "txtDeductorPAN", txtCITPin.Text)
+        Report.SetCrText(Report.ReportToView, "txtDeductorPAN", txtDeductorPAN.Text)
         Report.SetCrText(Report.ReportToView, "txtDeductorTAN", txtTAN.Text)
         Report.SetCrText(Report.ReportToView, "txtDeductorAddress", txtDeductorAddress.Text)
         Report.SetCrText(Report.ReportToView, "txtDeductorName", txtDeductorName.Text)

@@ -358,7 +358,7 @@ L1:
         Call SetCrText(ReportToView, "txtCITAddress", txtCITAddress.Text)
         Call SetCrText(ReportToView, "txtCITCity", txtCITCity.Text)
         Call SetCrText(ReportToView, "txtCITPin", txtCITPin.Text)
-        Call SetCrText(ReportToView, "txtDeductorPAN", txtCITPin.Text)
+        Call SetCrText(ReportToView, "txtDeductorPAN", txtDeductorPAN.Text)
         Call SetCrText(ReportToView, "txtDeductorTAN", txtTAN.Text)
         Call SetCrText(ReportToView, "txtDeductorAddress", txtDeductorAddress.Text)
         Call SetCrText(ReportToView, "txtDeductorName", txtDeductorName.Text)

@@ -126,6 +126,21 @@ Public Class Form131Tests
         Deductor.CloseChildren()
     End Sub
 
+    ' The previewed Form 133 certificate shows the deductor's PAN in its deductor PAN box.
+    <Fact>
+    Public Sub Form133_Preview_ShowsDeductorPAN()
+        Steps.Selected()
+        Ui.Run(Sub()
+                   Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form27DToolStripMenuItem").PerformClick()
+                   Dim f = Deductor.Child("frmForm133_27D")
+                   Ctl(Of RadioButton)(f, "radManual").Checked = True
+                   Ctl(Of Button)(f, "btnGenerateCertificate").PerformClick()
+                   Ctl(Of Button)(f, "btnPreview").PerformClick()
+               End Sub)
+        Assert.Contains("txtDeductorPAN:" & Deductor.Pan, PdfText(Steps.ExportPreview("frmForm133_27D")))
+        Deductor.CloseChildren()
+    End Sub
+
     Private Shared Sub QuarterCertificate(no As Long, menuItem As String, formName As String, route As String, certificates As String,
                                           name As String, pan As String)
         Ui.Messages.Clear()

@@ -156,4 +156,22 @@ Public Class CertificateTests
                            End Function)
         Assert.Equal({"FIRST BUYER", "RENAMED BUYER"}, names)
     End Sub
+
+    ' The previewed certificate shows the deductor's PAN in its deductor PAN box.
+    <Fact>
+    Public Sub Form27D_Preview_ShowsDeductorPAN()
+        Dim no = NewAssessee()
+        Ui.Run(Sub() Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form27DToolStripMenuItem").PerformClick())
+        Dim f = OpenForm("frmForm27D")
+        Dim shown = Ui.Run(Function()
+                               Field(Of RadioButton)(f, "radManual").Checked = True
+                               Click(f, "btnGenerateCertificate_Click")
+                               Click(f, "btnPreview_Click")
+                               Dim rpt = Field(Of Object)(DefaultForm("frmPreview"), "CrystalReportViewer1").ReportSource
+                               DefaultForm("frmPreview").Close()
+                               f.Close()
+                               Return CStr(rpt.ReportDefinition.ReportObjects("txtDeductorPAN").Text)
+                           End Function)
+        Assert.Equal(CStr(Sql("Select PAN From TDS_AssesseeInfo Where AssesseeNo=" & no)), shown)
+    End Sub
 End Class
