@@ -593,18 +593,18 @@ Partial Public Class frmForm130_16
                 dr10("Amount") = Microsoft.VisualBasic.Val(IIf(IsDBNull(DrComputation("OtherSection10Exempt")), 0, DrComputation("OtherSection10Exempt")))
                 dtTraces_Form16PartBSchesule80GDetails.Rows.Add(dr10)
             End If
-            ' The save order is section 10 details first, then the part B row, then the chapter
-            ' VI-A rows.
+            ' The save order is section 10 details first, then the chapter VI-A rows; the part B
+            ' row is saved after the loop.
             Connect.UpdateDataSet(StrOtherDed10Type, dtTraces_Form16PartBSchesule80GDetails)
 
-            ' The part B row is added to the table only after every field has been set. Only the
-            ' pass that adds it saves it; a later pass finds it already in the table.
+            ' The part B row is added to the table only after every field has been set. A later
+            ' pass finds it already in the table; it is saved once, after the last pass.
             If drdr16.RowState = DataRowState.Detached Then
                 dtTraces_Form_16PartBDetails.Rows.Add(drdr16)
-                Connect.UpdateDataSet(StrType, dtTraces_Form_16PartBDetails)
             End If
             Connect.UpdateDataSet(StrChapVIAType, dtTraces_16PartBChapVIADetails)
         Next
+        Connect.UpdateDataSet(StrType, dtTraces_Form_16PartBDetails)
 L40:
         Exit Sub
 L41:

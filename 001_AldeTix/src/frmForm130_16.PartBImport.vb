@@ -709,20 +709,22 @@ Partial Public Class frmForm130_16
             End If
 
 
-            ' Both detail tables are saved on every pass, before Part B. Part B itself is saved
-            ' only below.
+            ' Both detail tables are saved on every pass. Part B itself is saved once, after the
+            ' loop.
             Call Connect.UpdateDataSet(sqlOtherDed10, daOtherExempt10)
             Call Connect.UpdateDataSet(sqlChapVI, daChapVI)
 
-            ' Part B is written only by the pass that adds the row. On later passes Rows.Count is
-            ' already 1 and this block is skipped.
+            ' Part B is added by the first pass. On later passes Rows.Count is already 1 and this
+            ' block is skipped.
             If daTableBCNEW1.Rows.Count = 0 Then
                 daTableBCNEW1.Rows.Add(rowTableBCNEW1)
-                Call Connect.UpdateDataSet(sqlTableBCOLD1, daTableBCNEW1)
             End If
 
             recNo = recNo + 1
         Loop
+        ' The row is still unsaved, so it is written with the last pass's figures, as the detail
+        ' tables are.
+        Call Connect.UpdateDataSet(sqlTableBCOLD1, daTableBCNEW1)
 
 
 L40:

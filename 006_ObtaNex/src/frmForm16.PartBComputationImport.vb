@@ -566,11 +566,10 @@ Partial Public Class frmForm16
             newRow16("Gross80CCE") = Math.Round(dbl80ccg, 2)
 
 
-            ' The Part B row is added and saved only after Gross80CCE is set. Saving it earlier
-            ' would store the row without that total.
+            ' The Part B row is added only after Gross80CCE is set, and saved after the last
+            ' computation row.
             If newRow16.RowState = DataRowState.Detached Then
                 tblTDS16.Rows.Add(newRow16)
-                UpdateDataSet(rs16SQL, tblTDS16)
             End If
 
             'Chapter VI-A
@@ -710,6 +709,7 @@ Partial Public Class frmForm16
             UpdateDataSet(strChapVIASQL, tbl16B_ChapVIA_Deduc)
             i = i + 1
         Loop
+        UpdateDataSet(rs16SQL, tblTDS16)
 
 ' L0 is the single exit point for both the normal path and the error path.
 L0:

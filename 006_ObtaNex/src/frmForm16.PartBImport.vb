@@ -542,11 +542,10 @@ Partial Public Class frmForm16
             ' Math.Round rounds half to even. For example, 150000.455 becomes 150000.46, while
             ' 150000.445 becomes 150000.44.
             dr1("Gross80CCE") = Math.Round(dbl80CCEIncome, 2)
-            ' The header is written only after its investment total is known. The Chapter VI-A
-            ' details that follow do not feed back into it.
+            ' The header is added only after its investment total is known, and saved after the
+            ' last pass. The Chapter VI-A details that follow do not feed back into it.
             If dr1.RowState = DataRowState.Detached Then
                 dt1.Rows.Add(dr1)
-                UpdateDataSet(strdeductee, dt1)
             End If
 
             strSQL = "Delete From TDS_TRACES_Form16_ChapVIA_Details Where AssesseeNo =" & strAssesseeNoSql & " And AY ='" &
@@ -696,6 +695,7 @@ Partial Public Class frmForm16
             ' through L1 and skips all remaining rows.
             intRecNo = intRecNo + 1
         Loop
+        UpdateDataSet(strdeductee, dt1)
 L0:
         Exit Sub
 L1:

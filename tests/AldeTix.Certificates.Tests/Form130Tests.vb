@@ -202,6 +202,30 @@ Public Class Form130Tests
         Deductor.CloseChildren()
     End Sub
 
+    ' Where two annexure rows of one name and no PAN match a certificate, its Part B is saved with
+    ' the figures of the last row, whose details stand, by both the 24Q and the computation routes.
+    <Fact>
+    Public Sub Certificate_TwoRowsOfOneName_PartBTakesTheLastRow()
+        Dim no = Steps.Selected()
+        Sql("Delete From " & Annual & " Where AssesseeNo=" & no)
+        For Each salary In {600000, 700000}
+            Dim annexure = SalaryReturns.Annexure("EMPLOYEE PAIR", "PANNOTAVBL", salary)
+            Ui.Run(Sub() Ctl(Of Button)(annexure, "btnF5").PerformClick())
+            Deductor.CloseChildren()
+        Next
+        For Each route In {"rad24Q", "radComputation"}
+            Ui.Run(Sub()
+                       Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Form16FY1819ToolStripMenuItem7").PerformClick()
+                       Dim f = Deductor.Child("frmForm130_16")
+                       Ctl(Of RadioButton)(f, route).Checked = True
+                       Ctl(Of Button)(f, "btnGenerateCertificate").PerformClick()
+                   End Sub)
+            Deductor.CloseChildren()
+        Next
+        Assert.Equal("700000|700000|700000|700000", CStr(Sql("Select Group_Concat(SalaryA Separator '|') From TDS_TRACES_Form_16New_PartB p Where AssesseeNo=" & no &
+            " And FormType In ('16New-24Q','16New-Corporate') And Exists (Select 1 From TDS_TRACES_Certificate_Info_16 i Where i.AssesseeNo=p.AssesseeNo And i.FormType=p.FormType And i.CertificateNo=p.CertificateNo)")))
+    End Sub
+
     ' The employee's Q1 salary row saved through Form 138 (tax 7000) and the year's computation
     ' saved through the Q4 salary annexure.
     Private Shared Sub EnterReturn(no As Long)
