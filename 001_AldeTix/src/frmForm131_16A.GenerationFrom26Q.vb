@@ -25,6 +25,9 @@ Partial Public Class frmForm131_16A
         Dim CID As Double = -1
         Dim AutoCertificateNumber As Double = 0, intAuto As Double = 0
         Dim AddDeducteeAddress As String = ""
+        ' The rows each delete below removes, kept so that CatchError can put them back when no
+        ' new certificates were saved.
+        Dim dtOldSummary, dtOldAnnexureI, dtOldAnnexureII, dtOld16A As DataTable
 
         On Error Resume Next
 
@@ -66,6 +69,7 @@ Partial Public Class frmForm131_16A
                     " And CertificateGeneratedFrom = '26Q' )"
 
 
+            dtOldSummary = GetTable(Replace(strSQL, "Delete From", "Select * From", 1, 1))
             Call RunSql(strSQL)
 
             strSQL = "Delete From TDS_Form16A_AnnexureI  " & _
@@ -77,6 +81,7 @@ Partial Public Class frmForm131_16A
                     " And Quarter = '" & "Quarter-" & Strings.Right(cboQuarter.Text, 1) & "'" & _
                     " And CertificateGeneratedFrom = '26Q' )"
 
+            dtOldAnnexureI = GetTable(Replace(strSQL, "Delete From", "Select * From", 1, 1))
             Call RunSql(strSQL)
 
             strSQL = "Delete From TDS_Form16A_AnnexureII  " & _
@@ -88,6 +93,7 @@ Partial Public Class frmForm131_16A
                     " And Quarter = '" & "Quarter-" & Strings.Right(cboQuarter.Text, 1) & "'" & _
                     " And CertificateGeneratedFrom = '26Q' )"
 
+            dtOldAnnexureII = GetTable(Replace(strSQL, "Delete From", "Select * From", 1, 1))
             Call RunSql(strSQL)
 
             strSQL = "Delete From TDS_Form16A Where AssesseeNo =" & lblAssesseeNo.Text & _
@@ -96,6 +102,7 @@ Partial Public Class frmForm131_16A
                     " And CertificateGeneratedFrom = '26Q'"
 
 
+            dtOld16A = GetTable(Replace(strSQL, "Delete From", "Select * From", 1, 1))
             Call RunSql(strSQL)
 
 
@@ -963,6 +970,7 @@ Partial Public Class frmForm131_16A
             UpdateDataSet(strSQL2, tblC)
             UpdateDataSet(strSQL3, tblC1)
             UpdateDataSet(strSQL4, tblC2)
+            dtOld16A = Nothing
 
             MsgBox("Certificate Generated Successfully", vbInformation)
             LoadSavedList()
@@ -976,6 +984,13 @@ EndProc:
 
 CatchError:
         MsgBox("Error at frmForm131_16A : GenerateFrom26Q " & vbCrLf & Err.Description, vbInformation)
+        ' The certificates deleted above are put back, as the new ones were not saved.
+        If Not dtOld16A Is Nothing Then
+            Connect.RestoreRows("Select * From TDS_Form16A_PaymentSummary", dtOldSummary)
+            Connect.RestoreRows("Select * From TDS_Form16A_AnnexureI", dtOldAnnexureI)
+            Connect.RestoreRows("Select * From TDS_Form16A_AnnexureII", dtOldAnnexureII)
+            Connect.RestoreRows("Select * From TDS_Form16A", dtOld16A)
+        End If
         Resume EndProc
 
     End Sub

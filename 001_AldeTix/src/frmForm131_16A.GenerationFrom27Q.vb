@@ -14,6 +14,9 @@ Partial Public Class frmForm131_16A
         On Error GoTo ErrPart
 
         Dim strSql As String
+        ' The rows each delete below removes, kept so that the error handler can put them back when
+        ' no new certificates were saved.
+        Dim dtOldSummary, dtOldAnnexureI, dtOldAnnexureII, dtOld16A As DataTable
         Dim strDeducteeName As String = ""
         Dim strPANNumber As String = ""
         Dim strName, strPAN As String
@@ -70,19 +73,23 @@ Partial Public Class frmForm131_16A
 
             strSql = "Delete From TDS_Form16A_PaymentSummary  Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAY & "' And Quarter = '" & strQuarter & "' And CertificateID IN (Select CertificateID From TDS_Form16A Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAY & "' And Quarter = '" & strQuarter & "' And CertificateGeneratedFrom = '27Q' )"
 
+            dtOldSummary = GetTable(Replace(strSql, "Delete From", "Select * From", 1, 1))
             Connect.RunSql(strSql)
 
             strSql = "Delete From TDS_Form16A_AnnexureI  Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAY & "' And Quarter = '" & strQuarter & "' And CertificateID IN (Select CertificateID From TDS_Form16A Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAY & "' And Quarter = '" & strQuarter & "' And CertificateGeneratedFrom = '27Q' )"
 
+            dtOldAnnexureI = GetTable(Replace(strSql, "Delete From", "Select * From", 1, 1))
             Connect.RunSql(strSql)
 
             strSql = "Delete From TDS_Form16A_AnnexureII  Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAY & "' And Quarter = '" & strQuarter & "' And CertificateID IN (Select CertificateID From TDS_Form16A Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAY & "' And Quarter = '" & strQuarter & "' And CertificateGeneratedFrom = '27Q' )"
 
+            dtOldAnnexureII = GetTable(Replace(strSql, "Delete From", "Select * From", 1, 1))
             Connect.RunSql(strSql)
 
 
             strSql = "Delete From TDS_Form16A Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAY & "' And Quarter = '" & strQuarter & "' And CertificateGeneratedFrom = '27Q'"
 
+            dtOld16A = GetTable(Replace(strSql, "Delete From", "Select * From", 1, 1))
             Connect.RunSql(strSql)
 
 
@@ -837,6 +844,7 @@ Partial Public Class frmForm131_16A
             Connect.UpdateDataSet(strDeducteeSumm, dtDeducteeSumm)
             Connect.UpdateDataSet(strTDSAnnI1, dtTDSAnnI1)
             Connect.UpdateDataSet(strTDSAnnII, dtTDSAnnII)
+            dtOld16A = Nothing
 
             MsgBox("Certificate Generated Successfully", MsgBoxStyle.Information)
 
@@ -849,6 +857,13 @@ ExitPart:
 
 ErrPart:
         MsgBox("Error at frmForm131_16A : GenerateFrom27Q " & vbCrLf & Err.Description, MsgBoxStyle.Information)
+        ' The certificates deleted above are put back, as the new ones were not saved.
+        If Not dtOld16A Is Nothing Then
+            Connect.RestoreRows("Select * From TDS_Form16A_PaymentSummary", dtOldSummary)
+            Connect.RestoreRows("Select * From TDS_Form16A_AnnexureI", dtOldAnnexureI)
+            Connect.RestoreRows("Select * From TDS_Form16A_AnnexureII", dtOldAnnexureII)
+            Connect.RestoreRows("Select * From TDS_Form16A", dtOld16A)
+        End If
         Resume ExitPart
 
     End Sub

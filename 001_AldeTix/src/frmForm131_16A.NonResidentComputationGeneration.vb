@@ -48,6 +48,9 @@ Partial Public Class frmForm131_16A
         Dim strQuarterText As String
         Dim strQuarterNo As String
         Dim strPANFilter As String
+        ' The rows each delete below removes, kept so that the error handler can put them back when
+        ' no new certificates were saved.
+        Dim dtOldSummary, dtOldAnnexureI, dtOldAnnexureII, dtOld16A As DataTable
         On Error Resume Next
         strSQL = ""
         Dim dt As DataTable = New DataTable()
@@ -76,12 +79,16 @@ Partial Public Class frmForm131_16A
             strQuarterText = EscapeSqlText(cboQuarter.Text)
             strQuarterNo = EscapeSqlText(Strings.Right(cboQuarter.Text, 1))
             strSQL = "Delete From TDS_Form16A_PaymentSummary  Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAYText & "' And Quarter = 'Quarter-" & strQuarterNo & "' And CertificateID IN (Select CertificateID From TDS_Form16A Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAYText & "' And Quarter = 'Quarter-" & strQuarterNo & "' And CertificateGeneratedFrom = 'NonResidenceComputation' )"
+            dtOldSummary = GetTable(Replace(strSQL, "Delete From", "Select * From", 1, 1))
             RunSql(strSQL)
             strSQL = "Delete From TDS_Form16A_AnnexureI  Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAYText & "' And Quarter = 'Quarter-" & strQuarterNo & "' And CertificateID IN (Select CertificateID From TDS_Form16A Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAYText & "' And Quarter = 'Quarter-" & strQuarterNo & "' And CertificateGeneratedFrom = 'NonResidenceComputation' )"
+            dtOldAnnexureI = GetTable(Replace(strSQL, "Delete From", "Select * From", 1, 1))
             RunSql(strSQL)
             strSQL = "Delete From TDS_Form16A_AnnexureII  Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAYText & "' And Quarter = 'Quarter-" & strQuarterNo & "' And CertificateID IN (Select CertificateID From TDS_Form16A Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAYText & "' And Quarter = 'Quarter-" & strQuarterNo & "' And CertificateGeneratedFrom = 'NonResidenceComputation' )"
+            dtOldAnnexureII = GetTable(Replace(strSQL, "Delete From", "Select * From", 1, 1))
             RunSql(strSQL)
             strSQL = "Delete From TDS_Form16A Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & strAYText & "' And Quarter = 'Quarter-" & strQuarterNo & "' And CertificateGeneratedFrom = 'NonResidenceComputation'"
+            dtOld16A = GetTable(Replace(strSQL, "Delete From", "Select * From", 1, 1))
             RunSql(strSQL)
 
 
@@ -744,6 +751,7 @@ Partial Public Class frmForm131_16A
             UpdateDataSet(strSQLPayments, rsPayments)
             UpdateDataSet(strSQLDetails, dtDetails)
             UpdateDataSet(strSQLDepositAnnex, rsDetailLocal_DepositAnnex)
+            dtOld16A = Nothing
 
             MsgBox("Certificate Generated Successfully", vbInformation)
             Call LoadSavedList()
@@ -752,6 +760,13 @@ ExitProcedure:
         Exit Sub
 err_Renamed:
         MsgBox("Error at frmForm131_16A : GenerateFromNonResidentTDSComputation " & vbNewLine & Err.Description, vbInformation)
+        ' The certificates deleted above are put back, as the new ones were not saved.
+        If Not dtOld16A Is Nothing Then
+            Connect.RestoreRows("Select * From TDS_Form16A_PaymentSummary", dtOldSummary)
+            Connect.RestoreRows("Select * From TDS_Form16A_AnnexureI", dtOldAnnexureI)
+            Connect.RestoreRows("Select * From TDS_Form16A_AnnexureII", dtOldAnnexureII)
+            Connect.RestoreRows("Select * From TDS_Form16A", dtOld16A)
+        End If
         Resume ExitProcedure
     End Sub
 

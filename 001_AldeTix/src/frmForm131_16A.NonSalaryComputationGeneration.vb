@@ -12,6 +12,9 @@ Partial Public Class frmForm131_16A
 
 
         Dim dblAutoCertificateNo As Double = 0
+        ' The rows each delete below removes, kept so that the error handler can put them back when
+        ' no new certificates were saved.
+        Dim dtOldSummary, dtOldAnnexureI, dtOldAnnexureII, dtOld16A As DataTable
 
         Const strCertificateGeneratedFrom As String = "NonSalaryComputation"
         On Error Resume Next
@@ -77,14 +80,18 @@ Partial Public Class frmForm131_16A
         If intRadio = MsgBoxResult.Yes Then
             strSQL = "Delete From TDS_Form16A_PaymentSummary  Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & SqlText(txtAY.Text) & "' And Quarter = 'Quarter-" & SqlText(Microsoft.VisualBasic.Right(cboQuarter.Text, 1)) & "' " & _
                       "And CertificateID IN (Select CertificateID From TDS_Form16A Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & SqlText(txtAY.Text) & "' And Quarter = 'Quarter-" & SqlText(Microsoft.VisualBasic.Right(cboQuarter.Text, 1)) & "' And CertificateGeneratedFrom = 'NonSalaryComputation' )"
+            dtOldSummary = GetTable(Replace(strSQL, "Delete From", "Select * From", 1, 1))
             Connect.RunSql(strSQL)
             strSQL = "Delete From TDS_Form16A_AnnexureI  Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & SqlText(txtAY.Text) & "' And Quarter = 'Quarter-" & SqlText(Microsoft.VisualBasic.Right(cboQuarter.Text, 1)) & "' " & _
                         "And CertificateID IN (Select CertificateID From TDS_Form16A Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & SqlText(txtAY.Text) & "' And Quarter = 'Quarter-" & SqlText(Microsoft.VisualBasic.Right(cboQuarter.Text, 1)) & "' And CertificateGeneratedFrom = 'NonSalaryComputation' )"
+            dtOldAnnexureI = GetTable(Replace(strSQL, "Delete From", "Select * From", 1, 1))
             Connect.RunSql(strSQL)
             strSQL = "Delete From TDS_Form16A_AnnexureII  Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & SqlText(txtAY.Text) & "' And Quarter = 'Quarter-" & SqlText(Microsoft.VisualBasic.Right(cboQuarter.Text, 1)) & "' " & _
                         "And CertificateID IN (Select CertificateID From TDS_Form16A Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & SqlText(txtAY.Text) & "' And Quarter = 'Quarter-" & SqlText(Microsoft.VisualBasic.Right(cboQuarter.Text, 1)) & "' And CertificateGeneratedFrom = 'NonSalaryComputation' )"
+            dtOldAnnexureII = GetTable(Replace(strSQL, "Delete From", "Select * From", 1, 1))
             Connect.RunSql(strSQL)
             strSQL = "Delete From TDS_Form16A Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & SqlText(txtAY.Text) & "' And Quarter = 'Quarter-" & SqlText(Microsoft.VisualBasic.Right(cboQuarter.Text, 1)) & "' And CertificateGeneratedFrom = 'NonSalaryComputation'"
+            dtOld16A = GetTable(Replace(strSQL, "Delete From", "Select * From", 1, 1))
             Connect.RunSql(strSQL)
             strSQL = "Select Max(CertificateID)as MaxID From TDS_Form16A Where AssesseeNo =" & lblAssesseeNo.Text & " And AY = '" & SqlText(txtAY.Text) & "'"
             If Not blnIsMySql Then
@@ -655,6 +662,7 @@ NextDeducteeName:
             Connect.UpdateDataSet(SqlPaymentSummary, dtPaymentSummary)
             Connect.UpdateDataSet(SqlAnnexureI, dtAnnexureI)
             Connect.UpdateDataSet(SqlAnnexureII, dtAnnexureII)
+            dtOld16A = Nothing
 
             MsgBox("Certificate Generated Successfully", MsgBoxStyle.Information)
             LoadSavedList()
@@ -663,6 +671,13 @@ ExitProc:
         Exit Sub
 ErrHandler:
         MsgBox("Error at frmForm131_16A : GenerateFromNonSalaryTDSComputation " & vbCrLf & Err.Description, MsgBoxStyle.Information)
+        ' The certificates deleted above are put back, as the new ones were not saved.
+        If Not dtOld16A Is Nothing Then
+            Connect.RestoreRows("Select * From TDS_Form16A_PaymentSummary", dtOldSummary)
+            Connect.RestoreRows("Select * From TDS_Form16A_AnnexureI", dtOldAnnexureI)
+            Connect.RestoreRows("Select * From TDS_Form16A_AnnexureII", dtOldAnnexureII)
+            Connect.RestoreRows("Select * From TDS_Form16A", dtOld16A)
+        End If
         Resume ExitProc
     End Sub
 
