@@ -543,22 +543,22 @@ Err_Renamed:
         objRow("Place2") = txtplace2.Text
         objRow("Date2") = txtDate2.Text
         objRow("EstimatedIncomeFromSource") = Val(txtEstimatedTotalIncomeFromSources.Text)
-        ' Only a ticked box is written. An unticked box leaves the column as it was, so True stays
-        ' True on an existing row, and a new row keeps NULL rather than False.
-        If chkShedule1.Checked = True Then
-            objRow("chkSch1") = True
+        ' A ticked box writes True; an unticked box writes False over a stored value, so unticking
+        ' an existing row is kept, while a new row keeps NULL rather than False.
+        If chkShedule1.Checked = True OrElse Not IsDBNull(objRow("chkSch1")) Then
+            objRow("chkSch1") = chkShedule1.Checked
         End If
-        If chkShedule2.Checked = True Then
-            objRow("chkSch2") = True
+        If chkShedule2.Checked = True OrElse Not IsDBNull(objRow("chkSch2")) Then
+            objRow("chkSch2") = chkShedule2.Checked
         End If
-        If chkShedule3.Checked = True Then
-            objRow("chkSch3") = True
+        If chkShedule3.Checked = True OrElse Not IsDBNull(objRow("chkSch3")) Then
+            objRow("chkSch3") = chkShedule3.Checked
         End If
-        If chkShedule4.Checked = True Then
-            objRow("chkSch4") = True
+        If chkShedule4.Checked = True OrElse Not IsDBNull(objRow("chkSch4")) Then
+            objRow("chkSch4") = chkShedule4.Checked
         End If
-        If chkShedule5.Checked = True Then
-            objRow("chkSch5") = True
+        If chkShedule5.Checked = True OrElse Not IsDBNull(objRow("chkSch5")) Then
+            objRow("chkSch5") = chkShedule5.Checked
         End If
         ' An existing row is edited in place; only a row made by NewRow has to be added before the
         ' write.

@@ -583,13 +583,13 @@ L1:
         r("Place2") = txt15HPlace2.Text
         r("Date2") = txt15hDate2.Text
         r("EstimatedIncomeFromSource") = Val(txtEstimatedTotalIncomeFromSources.Text)
-        ' Only a ticked box writes a value. An unticked box leaves the column as it was: NULL on a
-        ' new row, or the earlier value on an edited row.
-        If Check1.Checked Then r("chkSch1") = True
-        If Check2.Checked Then r("chkSch2") = True
-        If Check3.Checked Then r("chkSch3") = True
-        If Check4.Checked Then r("chkSch4") = True
-        If Check5.Checked Then r("chkSch5") = True
+        ' A ticked box writes True; an unticked box writes False over a stored value, and leaves
+        ' NULL on a new row.
+        If Check1.Checked OrElse Not IsDBNull(r("chkSch1")) Then r("chkSch1") = Check1.Checked
+        If Check2.Checked OrElse Not IsDBNull(r("chkSch2")) Then r("chkSch2") = Check2.Checked
+        If Check3.Checked OrElse Not IsDBNull(r("chkSch3")) Then r("chkSch3") = Check3.Checked
+        If Check4.Checked OrElse Not IsDBNull(r("chkSch4")) Then r("chkSch4") = Check4.Checked
+        If Check5.Checked OrElse Not IsDBNull(r("chkSch5")) Then r("chkSch5") = Check5.Checked
 
         ' Only a row built with NewRow is added here. A row loaded by the query is already in tbl,
         ' and UpdateDataSet writes it back as a change.

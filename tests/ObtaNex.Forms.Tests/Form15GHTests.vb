@@ -188,6 +188,24 @@ Public Class Form15GHTests
     End Sub
 
     <Fact>
+    Public Sub Form15GOld_ScheduleUntickedAndSavedAgain_IsStoredUnticked()
+        Dim no = TheAssessee()
+        Dim f = OpenByMenu("Form15GOldToolStripMenuItem_Click", "FrmForm15GOld")
+        Dim pan = "ABCPX" & (DateTime.Now.Ticks Mod 10000).ToString("0000") & "X"
+        Ui.Run(Sub()
+                   Click(f, "btnNew_Click")
+                   SetText(f, "txtNameOfAssessee", "UNTICKED DECLARANT")
+                   SetText(f, "txtPAN", pan)
+                   Field(Of CheckBox)(f, "chkShedule1").Checked = True
+                   Click(f, "btnSave_Click")
+                   Field(Of CheckBox)(f, "chkShedule1").Checked = False
+                   Click(f, "btnSave_Click")
+               End Sub)
+        Assert.False(CBool(Sql("Select chkSch1 from TDS_Form15G where AssesseeNo=" & no & " and PAN='" & pan & "'")))
+        CloseForm("FrmForm15GOld")
+    End Sub
+
+    <Fact>
     Public Sub Form15GOld_DistinctiveNumbersTypedAsARange_ArePrintedAsTyped()
         TheAssessee()
         Dim f = OpenByMenu("Form15GOldToolStripMenuItem_Click", "FrmForm15GOld")
