@@ -93,7 +93,7 @@ Partial Public Class frmForm15GSupplement
                     .WriteElementString("ns2:Status", "7")
                 ElseIf sprBasicDetails_Sheet1.Cells(i, 5).Text = "Co-operative Bank" Then
                     .WriteElementString("ns2:Status", "8")
-                ElseIf sprBasicDetails_Sheet1.Cells(i, 5).Text = "Co-operative Bank" Then
+                ElseIf sprBasicDetails_Sheet1.Cells(i, 5).Text = "Private Discretionary Trust" Then
                     .WriteElementString("ns2:Status", "9")
                 End If
                 ' Unmatched residential status text leaves the element out.

@@ -88,7 +88,7 @@ Partial Public Class frmForm15GSupplement
                     writer.WriteElementString("ns2:Status", "7")
                 ElseIf sprBasicDetails_Sheet1.Cells(i, 5).Text = "Co-operative Bank" Then
                     writer.WriteElementString("ns2:Status", "8")
-                ElseIf sprBasicDetails_Sheet1.Cells(i, 5).Text = "Co-operative Bank" Then
+                ElseIf sprBasicDetails_Sheet1.Cells(i, 5).Text = "Private Discretionary Trust" Then
                     writer.WriteElementString("ns2:Status", "9")
                 End If
                 ' An unmatched residential status likewise leaves the element out.
