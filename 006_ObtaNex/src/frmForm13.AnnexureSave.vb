@@ -74,6 +74,7 @@ errLabel:
         ' Replace doubles single quotes, so a year text of a'b becomes a''b inside the literal.
         ' Val of an empty label gives 0, and the rows are then keyed to assessee 0.
         strSQL = "delete From TDS_Form13Annexure1A Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And AY='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
+        Dim dtOld As DataTable = Connect.GetTable(Replace(strSQL, "delete From", "Select * From"))
         Connect.RunSql(strSQL)
 
         ' The select runs after the delete, so it returns no rows and only gives dtTable the
@@ -101,7 +102,7 @@ errLabel:
         End With
         ' This write is a separate call from the delete above, so a failure between the two leaves
         ' this assessee and year with no rows in the table.
-        Connect.UpdateDataSet(strSQL, dtTable)
+        If Connect.UpdateDataSet(strSQL, dtTable) = False Then Connect.RestoreRows(strSQL, dtOld)
 
 ' Errors are shown in a message box and the method returns normally, so the caller cannot tell
 ' whether the save succeeded.
@@ -166,6 +167,7 @@ Err_Renamed:
         DataGateway.CheckDatabaseConnection()
         checkForm13IntOnSecuritiesTable()
         strSQL = "delete From TDS_Form13IntOnSecurities Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
+        Dim dtOld As DataTable = Connect.GetTable(Replace(strSQL, "delete From", "Select * From"))
         Connect.RunSql(strSQL)
 
         strSQL = "Select * From TDS_Form13IntOnSecurities Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
@@ -188,7 +190,7 @@ Err_Renamed:
                 dtTable.Rows.Add(dr)
             Next
         End With
-        Connect.UpdateDataSet(strSQL, dtTable)
+        If Connect.UpdateDataSet(strSQL, dtTable) = False Then Connect.RestoreRows(strSQL, dtOld)
 
 errLabel:
         Exit Sub
@@ -259,6 +261,7 @@ Err_Renamed:
             'Annexure II
             checkForm13AnnexureIITable()
             strSQL = "delete From TDS_Form13AnnexureII Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
+            Dim dtOld As DataTable = Connect.GetTable(Replace(strSQL, "delete From", "Select * From"))
             Connect.RunSql(strSQL)
 
             strSQL = "Select * From TDS_Form13AnnexureII Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
@@ -275,11 +278,12 @@ Err_Renamed:
                     dtTable.Rows.Add(dr)
                 Next
             End With
-            Connect.UpdateDataSet(strSQL, dtTable)
+            If Connect.UpdateDataSet(strSQL, dtTable) = False Then Connect.RestoreRows(strSQL, dtOld)
         Else
             DataGateway.CheckDatabaseConnection()
             checkForm13AnnexureII2Table()
             strSQL = "delete From TDS_Form13AnnexureII2 Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
+            Dim dtOld As DataTable = Connect.GetTable(Replace(strSQL, "delete From", "Select * From"))
             Connect.RunSql(strSQL)
 
             strSQL = "Select * From TDS_Form13AnnexureII2 Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
@@ -296,7 +300,7 @@ Err_Renamed:
                     dtTable.Rows.Add(dr)
                 Next
             End With
-            Connect.UpdateDataSet(strSQL, dtTable)
+            If Connect.UpdateDataSet(strSQL, dtTable) = False Then Connect.RestoreRows(strSQL, dtOld)
         End If
 
 errLabel:
@@ -391,6 +395,7 @@ Err_Renamed:
         DataGateway.CheckDatabaseConnection()
         checkForm13OtherInterestTable()
         strSQL = "delete From TDS_Form13OtherInterest Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
+        Dim dtOld As DataTable = Connect.GetTable(Replace(strSQL, "delete From", "Select * From"))
         Connect.RunSql(strSQL)
 
         strSQL = "Select * From TDS_Form13OtherInterest Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
@@ -413,7 +418,7 @@ Err_Renamed:
                 dtTable.Rows.Add(dr)
             Next
         End With
-        Connect.UpdateDataSet(strSQL, dtTable)
+        If Connect.UpdateDataSet(strSQL, dtTable) = False Then Connect.RestoreRows(strSQL, dtOld)
 
 errLabel:
         Exit Sub
@@ -480,6 +485,7 @@ Err_Renamed:
         DataGateway.CheckDatabaseConnection()
         checkForm13InsuranceCommissionTable()
         strSQL = "delete From TDS_Form13InsuranceCommission Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
+        Dim dtOld As DataTable = Connect.GetTable(Replace(strSQL, "delete From", "Select * From"))
         Connect.RunSql(strSQL)
 
         strSQL = "Select * From TDS_Form13InsuranceCommission Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
@@ -495,7 +501,7 @@ Err_Renamed:
                 dtTable.Rows.Add(dr)
             Next
         End With
-        Connect.UpdateDataSet(strSQL, dtTable)
+        If Connect.UpdateDataSet(strSQL, dtTable) = False Then Connect.RestoreRows(strSQL, dtOld)
 
 errLabel:
         Exit Sub
@@ -550,6 +556,7 @@ Err_Renamed:
         DataGateway.CheckDatabaseConnection()
         checkForm13DividendsTable()
         strSQL = "delete From TDS_Form13Dividends Where AssesseeNo = " & Val(lblAssesseeNo.Text) & "  And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
+        Dim dtOld As DataTable = Connect.GetTable(Replace(strSQL, "delete From", "Select * From"))
         Connect.RunSql(strSQL)
 
         strSQL = "Select * From TDS_Form13Dividends Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
@@ -570,7 +577,7 @@ Err_Renamed:
                 dtTable.Rows.Add(dr)
             Next
         End With
-        Connect.UpdateDataSet(strSQL, dtTable)
+        If Connect.UpdateDataSet(strSQL, dtTable) = False Then Connect.RestoreRows(strSQL, dtOld)
 
 errLabel:
         Exit Sub
@@ -632,6 +639,7 @@ Err_Renamed:
         DataGateway.CheckDatabaseConnection()
         checkForm13SalaryTable()
         strSQL = "delete From TDS_Form13Salary Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
+        Dim dtOld As DataTable = Connect.GetTable(Replace(strSQL, "delete From", "Select * From"))
         Connect.RunSql(strSQL)
 
         strSQL = "Select * From TDS_Form13Salary Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
@@ -652,7 +660,7 @@ Err_Renamed:
                 dtTable.Rows.Add(dr)
             Next
         End With
-        Connect.UpdateDataSet(strSQL, dtTable)
+        If Connect.UpdateDataSet(strSQL, dtTable) = False Then Connect.RestoreRows(strSQL, dtOld)
 
 errLabel:
         Exit Sub

@@ -24,6 +24,7 @@ Partial Public Class frmForm13
         ' because the save replaces the whole schedule for this assessee and year rather than
         ' merging with it.
         strSQL = "delete From TDS_Form13Rents Where AssesseeNo = " & lblAssesseeNo.Text & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
+        Dim dtOld As DataTable = GetTable(Replace(strSQL, "delete From", "Select * From"))
         Call RunSql(strSQL)
 
         ' After the delete this select matches no rows, so the returned table gives only the
@@ -47,7 +48,7 @@ Partial Public Class frmForm13
         Next
         ' The select text is passed again so the new rows are written to the same table and filter
         ' they were read from.
-        Call UpdateDataSet(strSQL, dtTable)
+        If UpdateDataSet(strSQL, dtTable) = False Then Connect.RestoreRows(strSQL, dtOld)
 
 ExitHandler:
         Exit Sub
@@ -118,6 +119,7 @@ ErrorHandler:
         ' Same replace-by-delete order as the rents schedule: table check, then delete, then an
         ' empty select used only for its columns.
         strSQL = "delete From TDS_Form13Contract Where AssesseeNo = " & lblAssesseeNo.Text & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
+        Dim dtOld As DataTable = GetTable(Replace(strSQL, "delete From", "Select * From"))
         Call RunSql(strSQL)
 
         strSQL = "Select * From TDS_Form13Contract Where AssesseeNo = " & lblAssesseeNo.Text & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
@@ -137,7 +139,7 @@ ErrorHandler:
             dtRow("Sums") = Val(sprContract_Sheet1.Cells(i, 4).Value)
             dtTable.Rows.Add(dtRow)
         Next
-        Call UpdateDataSet(strSQL, dtTable)
+        If UpdateDataSet(strSQL, dtTable) = False Then Connect.RestoreRows(strSQL, dtOld)
 
 ExitHandler:
         Exit Sub
@@ -209,6 +211,7 @@ ErrorHandler:
         ' Same replace-by-delete order as the rents schedule; this table has the same four
         ' columns.
         strSQL = "delete From TDS_Form13IP Where AssesseeNo = " & lblAssesseeNo.Text & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
+        Dim dtOld As DataTable = GetTable(Replace(strSQL, "delete From", "Select * From"))
         Call RunSql(strSQL)
 
         strSQL = "Select * From TDS_Form13IP Where AssesseeNo = " & lblAssesseeNo.Text & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
@@ -222,7 +225,7 @@ ErrorHandler:
             dtRow("EstimatedAmount") = Val(sprImmovableProperty_Sheet1.Cells(i, 1).Value)
             dtTable.Rows.Add(dtRow)
         Next
-        Call UpdateDataSet(strSQL, dtTable)
+        If UpdateDataSet(strSQL, dtTable) = False Then Connect.RestoreRows(strSQL, dtOld)
 
 ExitHandler:
         Exit Sub
@@ -285,6 +288,7 @@ ErrorHandler:
         ' Same replace-by-delete order as the rents schedule; this table has the same four
         ' columns.
         strSQL = "delete From TDS_Form13NotInsuranceCommission Where AssesseeNo = " & lblAssesseeNo.Text & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
+        Dim dtOld As DataTable = GetTable(Replace(strSQL, "delete From", "Select * From"))
         Call RunSql(strSQL)
 
         strSQL = "Select * From TDS_Form13NotInsuranceCommission Where AssesseeNo = " & lblAssesseeNo.Text & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
@@ -298,7 +302,7 @@ ErrorHandler:
             dtRow("EstimatedAmount") = Val(sprNotInsuranceCommission_Sheet1.Cells(i, 1).Value)
             dtTable.Rows.Add(dtRow)
         Next
-        Call UpdateDataSet(strSQL, dtTable)
+        If UpdateDataSet(strSQL, dtTable) = False Then Connect.RestoreRows(strSQL, dtOld)
 
 ExitHandler:
         Exit Sub
@@ -361,6 +365,7 @@ ErrorHandler:
         ' Same replace-by-delete order as the rents schedule; this table has the same four
         ' columns.
         strSQL = "delete From TDS_Form13Fees Where AssesseeNo = " & lblAssesseeNo.Text & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
+        Dim dtOld As DataTable = GetTable(Replace(strSQL, "delete From", "Select * From"))
         Call RunSql(strSQL)
 
         strSQL = "Select * From TDS_Form13Fees Where AssesseeNo = " & lblAssesseeNo.Text & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
@@ -374,7 +379,7 @@ ErrorHandler:
             dtRow("EstimatedAmount") = Val(sprFees_Sheet1.Cells(i, 1).Value)
             dtTable.Rows.Add(dtRow)
         Next
-        Call UpdateDataSet(strSQL, dtTable)
+        If UpdateDataSet(strSQL, dtTable) = False Then Connect.RestoreRows(strSQL, dtOld)
 
 ExitHandler:
         Exit Sub
@@ -398,6 +403,7 @@ ErrorHandler:
         ' Same replace-by-delete order as the rents schedule; this table has the same four
         ' columns.
         strSQL = "delete From TDS_Form13LotteryCommission Where AssesseeNo = " & lblAssesseeNo.Text & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
+        Dim dtOld As DataTable = GetTable(Replace(strSQL, "delete From", "Select * From"))
         Call RunSql(strSQL)
 
         strSQL = "Select * From TDS_Form13LotteryCommission Where AssesseeNo = " & lblAssesseeNo.Text & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
@@ -411,7 +417,7 @@ ErrorHandler:
             dtRow("EstimatedAmount") = Val(sprLotteryCommission_Sheet1.Cells(i, 1).Value)
             dtTable.Rows.Add(dtRow)
         Next
-        Call UpdateDataSet(strSQL, dtTable)
+        If UpdateDataSet(strSQL, dtTable) = False Then Connect.RestoreRows(strSQL, dtOld)
 
 ExitHandler:
         Exit Sub

@@ -73,6 +73,7 @@ Partial Public Class frmForm13
         ' label that is not numeric gives 0. Quotes in the AY text are doubled so it stays inside
         ' the string literal.
         str = "delete From TDS_Form13 Where AssesseeNo = " & CStr(Val(lblAssesseeNo.Text)) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
+        Dim dtOld As DataTable = GetTable(Replace(str, "delete From", "Select * From"))
         RunSql(str)
 
         ' Run after the delete, so this select always returns no rows. It only supplies an empty
@@ -139,7 +140,7 @@ Partial Public Class frmForm13
         dRow("AnnexIIDesignation") = txtAnnexIIDesignation.Text
         rsNew.Rows.Add(dRow)
 
-        UpdateDataSet(strSql, rsNew)
+        If UpdateDataSet(strSql, rsNew) = False Then Connect.RestoreRows(strSql, dtOld)
 
 
 L0:
@@ -290,6 +291,7 @@ L1:
         ' Same replace pattern as the header. Rows for this assessee and AY are deleted first,
         ' then rebuilt from the grid.
         str = "delete From TDS_Form13Units Where AssesseeNo = " & CStr(Val(lblAssesseeNo.Text)) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
+        Dim dtOld As DataTable = GetTable(Replace(str, "delete From", "Select * From"))
         RunSql(str)
 
         strSql = "Select * From TDS_Form13Units Where AssesseeNo = " & CStr(Val(lblAssesseeNo.Text)) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
@@ -315,7 +317,7 @@ L1:
             rsNew.Rows.Add(dRow)
         Next
 
-        UpdateDataSet(strSql, rsNew)
+        If UpdateDataSet(strSql, rsNew) = False Then Connect.RestoreRows(strSql, dtOld)
 
 L0:
         Exit Sub
@@ -387,6 +389,7 @@ L1:
         checkForm13SprVDetailsTable()
 
         str = "delete From TDS_Form13SprVDetails Where AssesseeNo = " & CStr(Val(lblAssesseeNo.Text)) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
+        Dim dtOld As DataTable = GetTable(Replace(str, "delete From", "Select * From"))
         RunSql(str)
 
         strSql = "Select * From TDS_Form13SprVDetails Where AssesseeNo = " & CStr(Val(lblAssesseeNo.Text)) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
@@ -405,7 +408,7 @@ L1:
             rsNew.Rows.Add(dRow)
         Next
 
-        UpdateDataSet(strSql, rsNew)
+        If UpdateDataSet(strSql, rsNew) = False Then Connect.RestoreRows(strSql, dtOld)
 
 L0:
         Exit Sub
@@ -426,6 +429,7 @@ L1:
         checkForm13SprVIDetailsTable()
 
         str = "delete From TDS_Form13SprVIDetails Where AssesseeNo = " & CStr(Val(lblAssesseeNo.Text)) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
+        Dim dtOld As DataTable = GetTable(Replace(str, "delete From", "Select * From"))
         RunSql(str)
 
         strSql = "Select * From TDS_Form13SprVIDetails Where AssesseeNo = " & CStr(Val(lblAssesseeNo.Text)) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
@@ -445,7 +449,7 @@ L1:
             rsNew.Rows.Add(dRow)
         Next
 
-        UpdateDataSet(strSql, rsNew)
+        If UpdateDataSet(strSql, rsNew) = False Then Connect.RestoreRows(strSql, dtOld)
 
 L0:
         Exit Sub
@@ -466,6 +470,7 @@ L1:
         checkForm13SprVIIDetailsTable()
 
         str = "delete From TDS_Form13SprVIIDetails Where AssesseeNo = " & CStr(Val(lblAssesseeNo.Text)) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
+        Dim dtOld As DataTable = GetTable(Replace(str, "delete From", "Select * From"))
         RunSql(str)
 
         strSql = "Select * From TDS_Form13SprVIIDetails Where AssesseeNo = " & CStr(Val(lblAssesseeNo.Text)) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
@@ -486,7 +491,7 @@ L1:
             rsNew.Rows.Add(dRow)
         Next
 
-        UpdateDataSet(strSql, rsNew)
+        If UpdateDataSet(strSql, rsNew) = False Then Connect.RestoreRows(strSql, dtOld)
 
 L0:
         Exit Sub
@@ -553,6 +558,7 @@ L1:
         checkForm13SprVIIIDetailsTable()
 
         str = "delete From TDS_Form13SprVIIIDetails Where AssesseeNo = " & CStr(Val(lblAssesseeNo.Text)) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
+        Dim dtOld As DataTable = GetTable(Replace(str, "delete From", "Select * From"))
         RunSql(str)
 
         strSql = "Select * From TDS_Form13SprVIIIDetails Where AssesseeNo = " & CStr(Val(lblAssesseeNo.Text)) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
@@ -574,7 +580,7 @@ L1:
             rsNew.Rows.Add(dRow)
         Next
 
-        UpdateDataSet(strSql, rsNew)
+        If UpdateDataSet(strSql, rsNew) = False Then Connect.RestoreRows(strSql, dtOld)
 
 L0:
         Exit Sub
@@ -645,6 +651,7 @@ L1:
         checkForm13SprIXDetailsTable()
 
         str = "delete From TDS_Form13SprIXDetails Where AssesseeNo = " & CStr(Val(lblAssesseeNo.Text)) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
+        Dim dtOld As DataTable = GetTable(Replace(str, "delete From", "Select * From"))
         RunSql(str)
 
         strSql = "Select * From TDS_Form13SprIXDetails Where AssesseeNo = " & CStr(Val(lblAssesseeNo.Text)) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
@@ -666,7 +673,7 @@ L1:
             rsNew.Rows.Add(dRow)
         Next
 
-        UpdateDataSet(strSql, rsNew)
+        If UpdateDataSet(strSql, rsNew) = False Then Connect.RestoreRows(strSql, dtOld)
 
 L0:
         Exit Sub
