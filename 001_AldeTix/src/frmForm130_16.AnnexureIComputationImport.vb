@@ -33,10 +33,11 @@ Partial Public Class frmForm130_16
 
         ' Existing annexure rows for this assessee, year, form type and certificate are deleted
         ' first, so running the import again replaces the rows rather than adding duplicates. The
-        ' delete runs even if the year's transaction table is missing or the import fails later,
-        ' and either case leaves the annexure empty for this certificate.
+        ' delete runs even if the year's transaction table is missing, which leaves the annexure
+        ' empty for this certificate; if the import fails later the rows read before it are written back.
         sSql = "Delete From TDS_TRACES_AnnexureI_BIN_Details_16 Where AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & Strings.Left(txtAY.Text, 4) & "' And FormType='16New-Corporate' And CertificateNo='" & strCertNoSql & "'"
-        Call RunSql(sSql)
+        Dim dtOld As DataTable = GetTable(Replace(sSql, "Delete From", "Select * From"))
+        Dim blnDeleted As Boolean = RunSql(sSql)
 
         ' This select runs after the delete, so it returns an empty table with the target columns.
         ' The same statement is passed to UpdateDataSet at the end, so it must keep naming the
@@ -607,18 +608,19 @@ Partial Public Class frmForm130_16
         End If
 
         ' All rows gathered for the four quarters are written in one call. If an error happens
-        ' earlier, nothing from this run is saved, but the delete above has already taken effect.
-        Call UpdateDataSet(sSqlSelect, ds)
+        ' earlier, nothing from this run is saved, and the rows deleted above are written back.
+        If UpdateDataSet(sSqlSelect, ds) = False And blnDeleted Then Connect.RestoreRows(sSqlSelect, dtOld)
 
 PROC_EXIT:
         Exit Sub
 
 PROC_ERR:
-        ' The error is shown to the user and not passed on. The caller cannot tell that the
-        ' annexure was left partly or wholly empty.
+        ' The error is shown to the user and not passed on; the rows deleted above are written
+        ' back.
         If Not sdr Is Nothing AndAlso Not sdr.IsClosed Then sdr.Close()
         If Not mySqlReader Is Nothing AndAlso Not mySqlReader.IsClosed Then mySqlReader.Close()
         MsgBox("Error at frmForm130_16 : ImportAnnexureIComputation " & vbNewLine & Err.Description, vbInformation)
+        If blnDeleted Then Connect.RestoreRows(sSqlSelect, dtOld)
         Resume PROC_EXIT
     End Sub
 #End Region 'Function related to form 16 Creation

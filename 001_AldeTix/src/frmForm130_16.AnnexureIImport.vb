@@ -518,8 +518,9 @@ Partial Public Class frmForm130_16
         ' All four quarters' rows are written in this one call. If no quarter gave a row, the
         ' certificate is left with none. A challan that appears in two quarters' returns gives two
         ' rows, one per quarter.
+        Dim dtOld As DataTable = Connect.GetTable(strSelectSql)
         Connect.RunSql(strDeleteSql)
-        Connect.UpdateDataSet(strSelectSql, tbl)
+        If Connect.UpdateDataSet(strSelectSql, tbl) = False Then Connect.RestoreRows(strSelectSql, dtOld)
 Last:
         Exit Sub
 L1:

@@ -708,8 +708,9 @@ Partial Public Class frmForm16
 
 
 
+        Dim dtOld As DataTable = Connect.GetTable(str1)
         Connect.RunSql(strDelete)
-        Connect.UpdateDataSet(str1, dtTableAnnexureIBIN)
+        If Connect.UpdateDataSet(str1, dtTableAnnexureIBIN) = False Then Connect.RestoreRows(str1, dtOld)
 
 Exit_Err:
         Exit Sub

@@ -5,7 +5,7 @@ Partial Public Class frmForm16
 
     Private Sub ImportAnnexureI(ByVal strPAN As String, ByVal strEmployeeName As String, ByVal strCertNo As String)
         ' Any failure jumps to L1, which skips the remaining quarters and the final save. The
-        ' delete below has already run by then, so the certificate is left with no saved rows.
+        ' delete below has already run by then, so L1 writes back the rows read before it.
         On Error GoTo L1
 
         ' These escaped copies go only into SQL text inside single quotes. The rows added to
@@ -30,7 +30,9 @@ Partial Public Class frmForm16
         ' The delete runs first, so rerunning the import replaces the rows rather than adding a
         ' second copy. The key is AssesseeNo, AY, FormType and CertificateNo.
         Sql = "Delete From TDS_TRACES_AnnexureI_BIN_Details_16 Where AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & strAYSql & "' And FormType='16-24Q' And CertificateNo='" & strCertNoSql & "'"
-        Connect.RunSql(Sql)
+        Dim strOldSql As String = Replace(Sql, "Delete From", "Select * From")
+        Dim dtOld As DataTable = Connect.GetTable(strOldSql)
+        Dim blnDeleted As Boolean = Connect.RunSql(Sql)
 
 
         ' This runs right after the delete with the same filter, so it returns an empty table that
@@ -525,13 +527,14 @@ Partial Public Class frmForm16
 
         ' One save writes the rows from every quarter. If no quarter matched, the table is empty
         ' and the earlier delete alone takes effect.
-        Connect.UpdateDataSet(adView, dsView)
+        If Connect.UpdateDataSet(adView, dsView) = False And blnDeleted Then Connect.RestoreRows(strOldSql, dtOld)
 L0:
         Exit Sub
 L1:
         ' The error is shown as information only. Resume L0 clears it and leaves the sub, so the
         ' caller is not told the import failed.
         MsgBox("Error at frmForm16 : ImportAnnexureI " & vbCrLf & Err.Description, MsgBoxStyle.Information)
+        If blnDeleted Then Connect.RestoreRows(strOldSql, dtOld)
         Resume L0
     End Sub
 
