@@ -228,10 +228,10 @@ Partial Public Class frmForm15HSupplement
                 intRes = intRes + 1
             End If
 
-            '------------------------------ COLUMN - 14 ----------------------------
+            '------------------------------ COLUMN - 18 ----------------------------
 
             ' Checking Email Address of Assessee
-            If sprBasicDetails_Sheet1.Cells(j, 14).Text = "" Then
+            If sprBasicDetails_Sheet1.Cells(j, 18).Text = "" Then
                 strText = "Please provide Email Address of Assessee in Row No " & j + 1 & " of Basic Details"
                 WriteErrorFile(intRes, strText)
                 intRes = intRes + 1

@@ -131,6 +131,35 @@ Public Class ConsolidatedTests
         CloseForm("frmForm15HSupplement")
     End Sub
 
+    ' A 15H declarant imported with a pincode but no email: the statement's validation asks for
+    ' the email in that declarant's row.
+    <Fact>
+    Public Sub Form15HStatement_DeclarantWithoutEmail_IsReportedByValidation()
+        TheAssessee()
+        Dim f = OpenByMenu("Form15HConsolidatedToolStripMenuItem9_Click", "frmForm15HSupplement")
+        Dim pan = "ABCPY" & (DateTime.Now.Ticks Mod 10000).ToString("0000") & "Y"
+        Dim txt = Path.Combine(Path.GetTempPath(), "test-15h-no-email.txt")
+        Dim cells = {"DD", "1", "No Email", pan, "01/01/1950", "", "", "12", "MG ROAD", "SUNRISE APTS", "CAMP", "PUNE", "", "MAHARASHTRA", "411001", "", "020", "24681357", "9876543210"}
+        File.WriteAllLines(txt, {"Record Type" & vbTab & "Sr. No.", "(1)" & vbTab & "(2)", String.Join(vbTab, cells)})
+        Ui.Run(Sub()
+                   Field(Of ComboBox)(f, "cboQuarter").SelectedIndex = 0
+                   Field(Of ComboBox)(f, "cboReturnType").SelectedIndex = 0
+               End Sub)
+        AnswerFileDialog(txt)
+        Ui.Run(Sub() Press(f, "btnImportTabDelimitedBasicDetails"))
+        Ui.Pump(300)
+        Dim seen = Ui.Run(Function()
+                              Dim basic = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprBasicDetails_Sheet1")
+                              Dim row = Enumerable.Range(0, basic.RowCount).First(Function(r) basic.Cells(r, 5).Text = pan)
+                              Press(f, "btnValidateData")
+                              Dim errors = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprValidation_Sheet1")
+                              Return (row + 1, Enumerable.Range(0, errors.RowCount).Select(Function(r) errors.Cells(r, 0).Text).ToList())
+                          End Function)
+        Assert.Contains("Please provide Email Address of Assessee in Row No " & seen.Item1 & " of Basic Details", seen.Item2)
+        File.Delete(txt)
+        CloseForm("frmForm15HSupplement")
+    End Sub
+
     ' The income lines of the 15H statement imported from their tab-delimited file are numbered
     ' from 1, the serial number the statement's XML carries.
     <Fact>
