@@ -270,7 +270,8 @@ L1:     MsgBox("Error at frmForm26QC: checkForm26QCDetailsTable " & vbCrLf & Err
         ' lnAssesseeNo is numeric and goes in unquoted; the FY and month text goes through
         ' SqlText.
         strSQL = "delete From TDS_Form26QC Where AssesseeNo = " & lnAssesseeNo.ToString & " And FY = '" & SqlText(lblFY.Text) & "' And ForMonth='" & SqlText(cboMonth.Text) & "'"
-        Connect.RunSql(strSQL)
+        Dim dtOld As DataTable = Connect.GetTable(Replace(strSQL, "delete From", "Select * From"))
+        Dim blnDeleted As Boolean = Connect.RunSql(strSQL)
 
         ' Uses the same filter as the delete above, so it returns no rows. It supplies the column
         ' layout for NewRow and is passed with DT to UpdateDataSet.
@@ -347,12 +348,13 @@ L1:     MsgBox("Error at frmForm26QC: checkForm26QCDetailsTable " & vbCrLf & Err
         DR("AckNo") = txtAckNo.Text
 
         DT.Rows.Add(DR)
-        Connect.UpdateDataSet(strSQL, DT)
+        If Connect.UpdateDataSet(strSQL, DT) = False Then blnSaveFailed = True : Connect.RestoreRows(strSQL, dtOld)
 L0:     Exit Sub
 ' The error is shown but not raised again; blnSaveFailed tells the caller that the save failed. If
-' the insert fails here, the delete above has already run.
+' the insert fails here, the rows read before the delete above are written back.
 L1:     MsgBox("Error at frmForm26QC : SaveForm26QC " & vbCrLf & Err.Description, MsgBoxStyle.Information)
         blnSaveFailed = True
+        If blnDeleted Then Connect.RestoreRows(strSQL, dtOld)
         Resume L0
     End Sub
 
@@ -371,7 +373,8 @@ L1:     MsgBox("Error at frmForm26QC : SaveForm26QC " & vbCrLf & Err.Description
 
         checkForm26QCDetailsTable()
         strSQL = "Delete From TDS_Form26QCDetails Where AssesseeNo = " & lnAssesseeNo.ToString & " And FY ='" & SqlText(lblFY.Text) & "' And ForMonth='" & SqlText(cboMonth.Text) & "' "
-        Connect.RunSql(strSQL)
+        Dim dtOld As DataTable = Connect.GetTable(Replace(strSQL, "Delete From", "Select * From"))
+        Dim blnDeleted As Boolean = Connect.RunSql(strSQL)
         strSQL = "Select * From TDS_Form26QCDetails Where AssesseeNo = " & lnAssesseeNo.ToString & " And FY ='" & SqlText(lblFY.Text) & "' And ForMonth='" & SqlText(cboMonth.Text) & "' "
         DT = Connect.GetTable(strSQL)
         For i As Integer = 0 To sprPaymentDetails_Sheet1.NonEmptyRowCount - 1
@@ -388,12 +391,13 @@ L1:     MsgBox("Error at frmForm26QC : SaveForm26QC " & vbCrLf & Err.Description
             DR("DateOfDeduction") = sprPaymentDetails_Sheet1.Cells(i, 4).Text
             DT.Rows.Add(DR)
         Next
-        Connect.UpdateDataSet(strSQL, DT)
+        If Connect.UpdateDataSet(strSQL, DT) = False Then blnSaveFailed = True : Connect.RestoreRows(strSQL, dtOld)
 L0:     Exit Sub
-' As in SaveForm26QC, the error is only shown. By this point the earlier delete may already have
-' removed the month's rows.
+' As in SaveForm26QC, the error is only shown, and the month's rows read before the delete are
+' written back.
 L1:     MsgBox("Error at frmForm26QC : SaveForm26QCDetails " & vbCrLf & Err.Description, MsgBoxStyle.Information)
         blnSaveFailed = True
+        If blnDeleted Then Connect.RestoreRows(strSQL, dtOld)
         Resume L0
     End Sub
 
