@@ -255,13 +255,13 @@ Partial Public Class frmTDSChart
     End Sub
 
     ''' <summary>
-    ''' The cut-off here is "2024-2025", not "2018-2019". Any earlier FY shows sprNonSalary, and
-    ''' only 2024-2025 onward shows the new-rate sheet.
+    ''' The cut-off here is "2024-2025", not "2018-2019". An earlier FY shows the non-salary sheet of
+    ''' its year, as radNonSalary does, and only 2024-2025 onward shows the new-rate sheet.
     ''' </summary>
     Private Sub radNewTDS_CheckedChanged(sender As Object, e As EventArgs) Handles radNewTDS.CheckedChanged
 
 
-        If frmAssesseeIndex.cboFY.Text < "2024-2025" Then
+        If frmAssesseeIndex.cboFY.Text < "2018-2019" Then
             sprNonSalary.Visible = True
             sprNonSalary.BringToFront()
             sprproposedTDSRate.Visible = False
@@ -272,6 +272,17 @@ Partial Public Class frmTDSChart
             sprTCS.Visible = False
             sprTCSFY18.Visible = False
             sprNonSalary.Dock = DockStyle.Fill
+        ElseIf frmAssesseeIndex.cboFY.Text < "2024-2025" Then
+            sprNonSalaryFY18.Visible = True
+            sprNonSalaryFY18.BringToFront()
+            sprproposedTDSRate.Visible = False
+            sprNonSalary.Visible = False
+            sprSalary.Visible = False
+            sprSalaryFY18.Visible = False
+            sprDueDateChart.Visible = False
+            sprTCS.Visible = False
+            sprTCSFY18.Visible = False
+            sprNonSalaryFY18.Dock = DockStyle.Fill
         Else
             sprproposedTDSRate.Visible = True
             sprproposedTDSRate.BringToFront()
