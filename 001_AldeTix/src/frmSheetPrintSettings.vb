@@ -206,10 +206,6 @@ L1:
         Dim bWhite As FarPoint.Win.LineBorder = New FarPoint.Win.LineBorder(Color.White)
         sprPreview.ActiveSheet.Rows(lRow).Border = bWhite
 
-        Dim lColumn As Integer
-        lColumn = sprPreview.ActiveSheet.ActiveColumnIndex
-        sprPreview.ActiveSheet.Columns.Add(lColumn, 1)
-
     End Sub
 
     Private Sub sprPreview_EditChange(sender As Object, e As FarPoint.Win.Spread.EditorNotifyEventArgs) Handles sprPreview.EditChange

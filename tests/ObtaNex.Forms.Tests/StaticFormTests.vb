@@ -152,3 +152,29 @@ Public Class Form61Tests
         CloseForm("frmForm61")
     End Sub
 End Class
+
+' The sheet-print settings of the TDS rate chart, from its Preview button.
+Public Class SheetPrintSettingsTests
+    ' Its Insert menu item on the preview sheet adds a row and no column.
+    <Fact>
+    Public Sub InsertOnThePreviewSheet_AddsARowOnly()
+        Dim f = OpenByMenu("TDSRateChartToolStripMenuItem_Click", "frmTDSChart")
+        Dim kept = Ui.DialogHandler
+        Dim size As Integer() = Nothing
+        Ui.DialogHandler = Function(d As Form)
+                               If d.Name <> "frmSheetPrintSettings" Then Return kept(d)
+                               Field(Of ToolStripMenuItem)(d, "InsertRowsToolStripMenuItem").PerformClick()
+                               Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(d, "sprPreview_Sheet1")
+                               size = {sheet.RowCount, sheet.ColumnCount}
+                               Press(d, "btnPrintCancel")
+                               Return True
+                           End Function
+        Try
+            Ui.Run(Sub() Press(f, "btnPreview"))
+        Finally
+            Ui.DialogHandler = kept
+            CloseForm("frmTDSChart")
+        End Try
+        Assert.Equal({6, 1}, size)
+    End Sub
+End Class
