@@ -351,7 +351,7 @@ L1:
     End Sub
     ''' <summary>
     ''' This does the same licence and login checks as the link handlers, for a URL given by the
-    ''' caller, in the embedded browser.
+    ''' caller, in the external browser when one is set, else in the embedded browser.
     ''' </summary>
     Private Sub NavigateToLink(ByVal strURL As String)
 
@@ -381,7 +381,7 @@ L1:
 
 
         If strWebbrowser <> "" Then
-            ChallanStatusByChrome()
+            DeclarationByChrome(strURL)
         Else
             On Error Resume Next
             frmWebTDSCPC.Show()
