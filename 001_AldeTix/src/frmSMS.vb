@@ -376,9 +376,13 @@ L1:
             intSubmitNosCount += intBulkNosCount(j)
             lblProcessStatus.Text = "Processed batch " & (j + 1).ToString & " of " & (strBulkNos.Length).ToString
             ProgressBar1.Value = j + 1
-            ' Pauses up to 2 seconds between batches. Stop sets the event to end the wait early.
+            ' Pauses up to 2 seconds between batches. Stop sets the event to end the wait early;
+            ' DoEvents keeps the form responsive meanwhile, so Stop can be pressed.
             SyncLock waiter
-                waiter.WaitOne(2000, False)
+                Dim dtWaitEnd As Date = Now.AddSeconds(2)
+                While Now < dtWaitEnd AndAlso Not waiter.WaitOne(50, False)
+                    Application.DoEvents()
+                End While
             End SyncLock
 
         Next

@@ -73,4 +73,49 @@ Public Class SmsTests
         Assert.Equal(pwd, CStr(GlobalValue("strSMSPassword")))
         Assert.Equal(0L, CLng(Sql("Select Count(*) From TDS_SMSOption Where SMSPassword='" & pwd & "'")))
     End Sub
+
+    ' Stop pressed while the first of two batches (101 numbers) is being sent ends the run before
+    ' the second: a stand-in gateway at the address the program's SMS service takes here accepts them.
+    <Fact>
+    Public Sub StopWhileSending_SendsNoFurtherBatch()
+        Program.Start()
+        Ui.Messages.Clear()
+        Dim sms = Ui.Run(Function()
+                             Field(Of ToolStripMenuItem)(DefaultForm("frmAssesseeIndex"), "SendSMSToAllInListToolStripMenuItem").PerformClick()
+                             Dim login = DefaultForm("frmLogin")
+                             Field(Of TextBox)(login, "txtUserID").Text = "TDSUSER"
+                             Field(Of TextBox)(login, "txtPassword").Text = "secret"
+                             Field(Of Button)(login, "btnProceed").PerformClick()
+                             Return DefaultForm("frmSMS")
+                         End Function)
+        Dim gateway As New System.Net.HttpListener
+        gateway.Prefixes.Add("http://127.0.0.1:80/")
+        gateway.Start()
+        Dim batches = 0
+        Threading.Tasks.Task.Run(Sub()
+                                     While gateway.IsListening
+                                         Dim c = gateway.GetContext()
+                                         batches += 1
+                                         If batches = 1 Then sms.BeginInvoke(New MethodInvoker(Sub() Field(Of Button)(sms, "btnStop").PerformClick()))
+                                         Dim reply = Text.Encoding.UTF8.GetBytes("<s:Envelope xmlns:s=""http://schemas.xmlsoap.org/soap/envelope/""><s:Body><SubmitSMSDLTResponse xmlns=""http://businesssms.co.in/""><SubmitSMSDLTResult><r>Message Submitted</r></SubmitSMSDLTResult></SubmitSMSDLTResponse></s:Body></s:Envelope>")
+                                         c.Response.ContentType = "text/xml; charset=utf-8"
+                                         c.Response.ContentLength64 = reply.Length
+                                         c.Response.OutputStream.Write(reply, 0, reply.Length)
+                                         c.Response.Close()
+                                     End While
+                                 End Sub)
+        Try
+            Ui.Run(Sub()
+                       Field(Of TextBox)(sms, "txtMobileNumbers").Text = String.Join(",", Enumerable.Range(0, 101).Select(Function(i) (9876500000L + i).ToString()))
+                       Field(Of TextBox)(sms, "txtTemplate").Text = "1107"
+                       Field(Of TextBox)(sms, "txtMsgText").Text = "Your TDS return is filed."
+                       Field(Of Button)(sms, "btnSubmit").PerformClick()
+                   End Sub)
+            Ui.Pump(300)
+        Finally
+            gateway.Close()
+            Ui.Run(Sub() sms.Close())
+        End Try
+        Assert.True(batches = 1, batches & " batches; " & String.Join(" | ", Ui.Messages))
+    End Sub
 End Class
