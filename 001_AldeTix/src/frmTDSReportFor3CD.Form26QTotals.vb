@@ -21,12 +21,11 @@ Partial Public Class frmTDSReportFor3CD
         Dim dtTDS As New DataTable
         Dim strSQLQueryTDS As String
         Dim strSectionCode As String
-        ' The section code becomes a prefix for LIKE. With section "194C" and nature "X" the
+        ' The section code becomes the LIKE pattern. With section "194C" and nature "X" the
         ' pattern is "194C-X%", which matches only that nature. With no nature the pattern is
-        ' "194C%", which matches every stored code that starts with "194C", with or without a
-        ' nature suffix.
+        ' "194C", which matches only that stored code, not a longer one such as "194C1".
         If String.IsNullOrEmpty(strNatureOfPayment) = False Then
-            strSectionCode = strSection & "-" & strNatureOfPayment
+            strSectionCode = strSection & "-" & strNatureOfPayment & "%"
         Else
             strSectionCode = strSection
         End If
@@ -43,7 +42,7 @@ Partial Public Class frmTDSReportFor3CD
                 ' IsNull on UpdationMode matters: without it a NULL mode would make NOT IN unknown
                 ' and drop the row. A table name cannot be a SQL parameter, so it is joined into
                 ' the text (the quarter's subquery) while the values go in as parameters.
-                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt From " & strTable26Q1 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'"
+                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt From " & strTable26Q1 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 ' The assessee number is read from the label for every query, so the label must
@@ -66,7 +65,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Total Amt On Which Tax Required To Be Deducted Out Of 4
-                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From " & strTable26Q1 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From " & strTable26Q1 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode" & " And Left(ReasonForNonDed,1) Not IN ('B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 ' The query above drops rows whose reason code starts with B, T, Y, S, Z or R, but
                 ' keeps 'A' rows, and it needs TotalTaxDeducted above zero. A NULL ReasonForNonDed
                 ' makes Left return NULL, so NOT IN yields unknown and the row is left out. An
@@ -84,7 +83,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Total Amt On Which Tax Deducted At Specified Rate Out Of 5
-                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From " & strTable26Q1 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From " & strTable26Q1 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode" & " And Left(ReasonForNonDed,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 ' The query above leaves out 'A' rows as well as 'B' rows. So 'A' rows go only to
                 ' columns 7 and 8, and 'B' rows are in neither column 4 nor this column.
                 Call CheckDatabaseConnection()
@@ -101,7 +100,7 @@ Partial Public Class frmTDSReportFor3CD
 
 
                 'Amount Of Tax Deducted Out Of 6
-                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOutOf6 From " & strTable26Q1 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOutOf6 From " & strTable26Q1 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode" & " And Left(ReasonForNonDed,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 ' The query above uses exactly the filter of column 5 but sums TotalTaxDeducted
                 ' instead of AmountOfPayment. Keep the two filters identical, or the tax will not
                 ' match the amount it was deducted on.
@@ -118,7 +117,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Total Amt On Which Tax Deducted Less Than Specified Rate Out Of 7
-                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From " & strTable26Q1 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From " & strTable26Q1 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
                 ' Columns 7 and 8 take only rows whose reason code starts with 'A'. A NULL reason
                 ' never equals 'A', so such rows fall outside columns 4 through 8 alike and appear
                 ' only in the first total and the not-deposited total.
@@ -135,7 +134,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Amount Of Tax Deducted On 8
-                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOn8 From " & strTable26Q1 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOn8 From " & strTable26Q1 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
                 ' Column 8 shares column 7's filter and sums the tax on those rows.
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
@@ -150,7 +149,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Amount Of Tax Deduction Not Deposited To Central Govt Out Of 6 And 8
-                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From " & strTable26Q1 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') And ChallanRowNo = 0" & " And SectionCode Like @SectionCode + '%'" & " And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From " & strTable26Q1 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') And ChallanRowNo = 0" & " And SectionCode Like @SectionCode" & " And Isnull(TotalTaxDeducted,0) > 0"
                 ' The query above ignores the reason code and counts rows with tax deducted whose
                 ' ChallanRowNo is 0. A NULL ChallanRowNo does not equal 0, so such rows are not
                 ' counted. Example: rows with tax 500 and 300 and ChallanRowNo 0, plus one with
@@ -173,7 +172,7 @@ Partial Public Class frmTDSReportFor3CD
             ' mix rules.
             If str26Q2ReturnType <> "" And CheckTableExist(strYearTable26Q) = True Then
 
-                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt From " & strTable26Q2 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'"
+                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt From " & strTable26Q2 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -187,7 +186,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Total Amt On Which Tax Required To Be Deducted Out Of 4
-                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From " & strTable26Q2 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From " & strTable26Q2 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode" & " And Left(ReasonForNonDed,1) Not IN ('B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -201,7 +200,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Total Amt On Which Tax Deducted At Specified Rate Out Of 5
-                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From " & strTable26Q2 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From " & strTable26Q2 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode" & " And Left(ReasonForNonDed,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -216,7 +215,7 @@ Partial Public Class frmTDSReportFor3CD
 
 
                 'Amount Of Tax Deducted Out Of 6
-                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOutOf6 From " & strTable26Q2 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOutOf6 From " & strTable26Q2 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode" & " And Left(ReasonForNonDed,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -230,7 +229,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Total Amt On Which Tax Deducted Less Than Specified Rate Out Of 7
-                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From " & strTable26Q2 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From " & strTable26Q2 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -244,7 +243,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Amount Of Tax Deducted On 8
-                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOn8 From " & strTable26Q2 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOn8 From " & strTable26Q2 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -258,7 +257,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Amount Of Tax Deduction Not Deposited To Central Govt Out Of 6 And 8
-                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From " & strTable26Q2 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') And ChallanRowNo = 0" & " And SectionCode Like @SectionCode + '%'" & " And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From " & strTable26Q2 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') And ChallanRowNo = 0" & " And SectionCode Like @SectionCode" & " And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -274,7 +273,7 @@ Partial Public Class frmTDSReportFor3CD
 
             If str26Q3ReturnType <> "" And CheckTableExist(strYearTable26Q) = True Then
 
-                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt From " & strTable26Q3 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'"
+                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt From " & strTable26Q3 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -288,7 +287,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Total Amt On Which Tax Required To Be Deducted Out Of 4
-                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From " & strTable26Q3 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From " & strTable26Q3 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode" & " And Left(ReasonForNonDed,1) Not IN ('B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -302,7 +301,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Total Amt On Which Tax Deducted At Specified Rate Out Of 5
-                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From " & strTable26Q3 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From " & strTable26Q3 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode" & " And Left(ReasonForNonDed,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -317,7 +316,7 @@ Partial Public Class frmTDSReportFor3CD
 
 
                 'Amount Of Tax Deducted Out Of 6
-                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOutOf6 From " & strTable26Q3 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOutOf6 From " & strTable26Q3 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode" & " And Left(ReasonForNonDed,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -331,7 +330,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Total Amt On Which Tax Deducted Less Than Specified Rate Out Of 7
-                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From " & strTable26Q3 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From " & strTable26Q3 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -345,7 +344,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Amount Of Tax Deducted On 8
-                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOn8 From " & strTable26Q3 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOn8 From " & strTable26Q3 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -359,7 +358,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Amount Of Tax Deduction Not Deposited To Central Govt Out Of 6 And 8
-                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From " & strTable26Q3 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') And ChallanRowNo = 0" & " And SectionCode Like @SectionCode + '%'" & " And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From " & strTable26Q3 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') And ChallanRowNo = 0" & " And SectionCode Like @SectionCode" & " And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -375,7 +374,7 @@ Partial Public Class frmTDSReportFor3CD
 
             If str26Q4ReturnType <> "" And CheckTableExist(strYearTable26Q) = True Then
 
-                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt From " & strTable26Q4 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'"
+                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtPaymentOrReceipt From " & strTable26Q4 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -389,7 +388,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Total Amt On Which Tax Required To Be Deducted Out Of 4
-                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From " & strTable26Q4 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete')" & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 From " & strTable26Q4 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete')" & " And SectionCode Like @SectionCode" & " And Left(ReasonForNonDed,1) Not IN ('B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -403,7 +402,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Total Amt On Which Tax Deducted At Specified Rate Out Of 5
-                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From " & strTable26Q4 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 From " & strTable26Q4 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode" & " And Left(ReasonForNonDed,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -418,7 +417,7 @@ Partial Public Class frmTDSReportFor3CD
 
 
                 'Amount Of Tax Deducted Out Of 6
-                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOutOf6 From " & strTable26Q4 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOutOf6 From " & strTable26Q4 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode" & " And Left(ReasonForNonDed,1) Not IN ('A','B','T','Y','S','Z','R') And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -432,7 +431,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Total Amt On Which Tax Deducted Less Than Specified Rate Out Of 7
-                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From " & strTable26Q4 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(AmountOfPayment),0) as TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 From " & strTable26Q4 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -446,7 +445,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Amount Of Tax Deducted On 8
-                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOn8 From " & strTable26Q4 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode + '%'" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedOn8 From " & strTable26Q4 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') " & " And SectionCode Like @SectionCode" & " And Left(ReasonForNonDed,1) = 'A' And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
@@ -460,7 +459,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdTDS = Nothing
 
                 'Amount Of Tax Deduction Not Deposited To Central Govt Out Of 6 And 8
-                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From " & strTable26Q4 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') And ChallanRowNo = 0" & " And SectionCode Like @SectionCode + '%'" & " And Isnull(TotalTaxDeducted,0) > 0"
+                strSQLQueryTDS = "Select IsNull(Sum(TotalTaxDeducted),0) as AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 From " & strTable26Q4 + " Where AssesseeNo = @AssesseeNo And ReturnType=@ReturnType" & " And Isnull(UpdationMode,'') Not IN ('Delete') And ChallanRowNo = 0" & " And SectionCode Like @SectionCode" & " And Isnull(TotalTaxDeducted,0) > 0"
                 Call CheckDatabaseConnection()
                 cmdTDS = New SqlCommand(strSQLQueryTDS, TaxPro_TDS.cnTPTDS)
                 cmdTDS.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)

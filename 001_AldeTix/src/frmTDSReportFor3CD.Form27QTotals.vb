@@ -24,10 +24,10 @@ Partial Public Class frmTDSReportFor3CD
         Dim strSQLQuery As String
         Dim strSections As String
 
-        ' Builds the SectionCode prefix. For section "195" and nature "27" the pattern becomes
-        ' "195-27%". With no nature it is "195%", which matches every code that starts with 195.
+        ' Builds the SectionCode pattern. For section "195" and nature "27" the pattern becomes
+        ' "195-27%". With no nature it is "195", which matches only that code.
         If Not String.IsNullOrEmpty(strNatureOfPayment) Then
-            strSections = strSection & "-" & strNatureOfPayment
+            strSections = strSection & "-" & strNatureOfPayment & "%"
         Else
             strSections = strSection
         End If
@@ -53,7 +53,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdChild.Parameters.AddWithValue("@ReturnType", str27Q1ReturnType)
                 ' The pattern goes through LIKE, so any % or _ inside strSection or
                 ' strNatureOfPayment also acts as a wildcard.
-                cmdChild.Parameters.AddWithValue("@Sections", strSections & "%")
+                cmdChild.Parameters.AddWithValue("@Sections", strSections)
                 ' An aggregate without GROUP BY always returns exactly one row. With no matching
                 ' rows, IsNull turns the NULL sum into 0, so Read succeeds and adds zero.
                 rdoChild = cmdChild.ExecuteReader
@@ -74,7 +74,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmdChild.Parameters.AddWithValue("@ReturnType", str27Q1ReturnType)
-                cmdChild.Parameters.AddWithValue("@Sections", strSections & "%")
+                cmdChild.Parameters.AddWithValue("@Sections", strSections)
                 rdoChild = cmdChild.ExecuteReader
                 If rdoChild.Read Then
                     dblTotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 += Val(rdoChild.Item("TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4"))
@@ -91,7 +91,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmdChild.Parameters.AddWithValue("@ReturnType", str27Q1ReturnType)
-                cmdChild.Parameters.AddWithValue("@Sections", strSections & "%")
+                cmdChild.Parameters.AddWithValue("@Sections", strSections)
                 rdoChild = cmdChild.ExecuteReader
                 If rdoChild.Read Then
                     dblTotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 += Val(rdoChild.Item("TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5"))
@@ -107,7 +107,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmdChild.Parameters.AddWithValue("@ReturnType", str27Q1ReturnType)
-                cmdChild.Parameters.AddWithValue("@Sections", strSections & "%")
+                cmdChild.Parameters.AddWithValue("@Sections", strSections)
                 rdoChild = cmdChild.ExecuteReader
                 If rdoChild.Read Then
                     dblAmtOfTaxDeductedOutOf6 += Val(rdoChild.Item("AmtOfTaxDeductedOutOf6"))
@@ -122,7 +122,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmdChild.Parameters.AddWithValue("@ReturnType", str27Q1ReturnType)
-                cmdChild.Parameters.AddWithValue("@Sections", strSections & "%")
+                cmdChild.Parameters.AddWithValue("@Sections", strSections)
                 rdoChild = cmdChild.ExecuteReader
                 If rdoChild.Read Then
                     dblTotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 += Val(rdoChild.Item("TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7"))
@@ -136,7 +136,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmdChild.Parameters.AddWithValue("@ReturnType", str27Q1ReturnType)
-                cmdChild.Parameters.AddWithValue("@Sections", strSections & "%")
+                cmdChild.Parameters.AddWithValue("@Sections", strSections)
                 rdoChild = cmdChild.ExecuteReader
                 If rdoChild.Read Then
                     dblAmtOfTaxDeductedOn8 += Val(rdoChild.Item("AmtOfTaxDeductedOn8"))
@@ -152,7 +152,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmdChild.Parameters.AddWithValue("@ReturnType", str27Q1ReturnType)
-                cmdChild.Parameters.AddWithValue("@Sections", strSections & "%")
+                cmdChild.Parameters.AddWithValue("@Sections", strSections)
                 rdoChild = cmdChild.ExecuteReader
                 If rdoChild.Read Then
                     dblAmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 += Val(rdoChild.Item("AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8"))
@@ -170,7 +170,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmdChild.Parameters.AddWithValue("@ReturnType", str27Q2ReturnType)
-                cmdChild.Parameters.AddWithValue("@Sections", strSections & "%")
+                cmdChild.Parameters.AddWithValue("@Sections", strSections)
                 rdoChild = cmdChild.ExecuteReader
                 If rdoChild.Read Then
                     dblTotalAmtPaymentOrReceipt += Val(rdoChild.Item("TotalAmtPaymentOrReceipt"))
@@ -183,7 +183,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmdChild.Parameters.AddWithValue("@ReturnType", str27Q2ReturnType)
-                cmdChild.Parameters.AddWithValue("@Sections", strSections & "%")
+                cmdChild.Parameters.AddWithValue("@Sections", strSections)
                 rdoChild = cmdChild.ExecuteReader
                 If rdoChild.Read Then
                     dblTotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 += Val(rdoChild.Item("TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4"))
@@ -196,7 +196,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmdChild.Parameters.AddWithValue("@ReturnType", str27Q2ReturnType)
-                cmdChild.Parameters.AddWithValue("@Sections", strSections & "%")
+                cmdChild.Parameters.AddWithValue("@Sections", strSections)
                 rdoChild = cmdChild.ExecuteReader
                 If rdoChild.Read Then
                     dblTotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 += Val(rdoChild.Item("TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5"))
@@ -209,7 +209,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmdChild.Parameters.AddWithValue("@ReturnType", str27Q2ReturnType)
-                cmdChild.Parameters.AddWithValue("@Sections", strSections & "%")
+                cmdChild.Parameters.AddWithValue("@Sections", strSections)
                 rdoChild = cmdChild.ExecuteReader
                 If rdoChild.Read Then
                     dblAmtOfTaxDeductedOutOf6 += Val(rdoChild.Item("AmtOfTaxDeductedOutOf6"))
@@ -222,7 +222,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmdChild.Parameters.AddWithValue("@ReturnType", str27Q2ReturnType)
-                cmdChild.Parameters.AddWithValue("@Sections", strSections & "%")
+                cmdChild.Parameters.AddWithValue("@Sections", strSections)
                 rdoChild = cmdChild.ExecuteReader
                 If rdoChild.Read Then
                     dblTotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 += Val(rdoChild.Item("TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7"))
@@ -235,7 +235,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmdChild.Parameters.AddWithValue("@ReturnType", str27Q2ReturnType)
-                cmdChild.Parameters.AddWithValue("@Sections", strSections & "%")
+                cmdChild.Parameters.AddWithValue("@Sections", strSections)
                 rdoChild = cmdChild.ExecuteReader
                 If rdoChild.Read Then
                     dblAmtOfTaxDeductedOn8 += Val(rdoChild.Item("AmtOfTaxDeductedOn8"))
@@ -248,7 +248,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmdChild.Parameters.AddWithValue("@ReturnType", str27Q2ReturnType)
-                cmdChild.Parameters.AddWithValue("@Sections", strSections & "%")
+                cmdChild.Parameters.AddWithValue("@Sections", strSections)
                 rdoChild = cmdChild.ExecuteReader
                 If rdoChild.Read Then
                     dblAmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 += Val(rdoChild.Item("AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8"))
@@ -265,7 +265,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmdChild.Parameters.AddWithValue("@ReturnType", str27Q3ReturnType)
-                cmdChild.Parameters.AddWithValue("@Sections", strSections & "%")
+                cmdChild.Parameters.AddWithValue("@Sections", strSections)
                 rdoChild = cmdChild.ExecuteReader
                 If rdoChild.Read Then
                     dblTotalAmtPaymentOrReceipt += Val(rdoChild.Item("TotalAmtPaymentOrReceipt"))
@@ -278,7 +278,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmdChild.Parameters.AddWithValue("@ReturnType", str27Q3ReturnType)
-                cmdChild.Parameters.AddWithValue("@Sections", strSections & "%")
+                cmdChild.Parameters.AddWithValue("@Sections", strSections)
                 rdoChild = cmdChild.ExecuteReader
                 If rdoChild.Read Then
                     dblTotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 += Val(rdoChild.Item("TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4"))
@@ -291,7 +291,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmdChild.Parameters.AddWithValue("@ReturnType", str27Q3ReturnType)
-                cmdChild.Parameters.AddWithValue("@Sections", strSections & "%")
+                cmdChild.Parameters.AddWithValue("@Sections", strSections)
                 rdoChild = cmdChild.ExecuteReader
                 If rdoChild.Read Then
                     dblTotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 += Val(rdoChild.Item("TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5"))
@@ -304,7 +304,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmdChild.Parameters.AddWithValue("@ReturnType", str27Q3ReturnType)
-                cmdChild.Parameters.AddWithValue("@Sections", strSections & "%")
+                cmdChild.Parameters.AddWithValue("@Sections", strSections)
                 rdoChild = cmdChild.ExecuteReader
                 If rdoChild.Read Then
                     dblAmtOfTaxDeductedOutOf6 += Val(rdoChild.Item("AmtOfTaxDeductedOutOf6"))
@@ -317,7 +317,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmdChild.Parameters.AddWithValue("@ReturnType", str27Q3ReturnType)
-                cmdChild.Parameters.AddWithValue("@Sections", strSections & "%")
+                cmdChild.Parameters.AddWithValue("@Sections", strSections)
                 rdoChild = cmdChild.ExecuteReader
                 If rdoChild.Read Then
                     dblTotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 += Val(rdoChild.Item("TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7"))
@@ -330,7 +330,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmdChild.Parameters.AddWithValue("@ReturnType", str27Q3ReturnType)
-                cmdChild.Parameters.AddWithValue("@Sections", strSections & "%")
+                cmdChild.Parameters.AddWithValue("@Sections", strSections)
                 rdoChild = cmdChild.ExecuteReader
                 If rdoChild.Read Then
                     dblAmtOfTaxDeductedOn8 += Val(rdoChild.Item("AmtOfTaxDeductedOn8"))
@@ -343,7 +343,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmdChild.Parameters.AddWithValue("@ReturnType", str27Q3ReturnType)
-                cmdChild.Parameters.AddWithValue("@Sections", strSections & "%")
+                cmdChild.Parameters.AddWithValue("@Sections", strSections)
                 rdoChild = cmdChild.ExecuteReader
                 If rdoChild.Read Then
                     dblAmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 += Val(rdoChild.Item("AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8"))
@@ -360,7 +360,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmdChild.Parameters.AddWithValue("@ReturnType", str27Q4ReturnType)
-                cmdChild.Parameters.AddWithValue("@Sections", strSections & "%")
+                cmdChild.Parameters.AddWithValue("@Sections", strSections)
                 rdoChild = cmdChild.ExecuteReader
                 If rdoChild.Read Then
                     dblTotalAmtPaymentOrReceipt += Val(rdoChild.Item("TotalAmtPaymentOrReceipt"))
@@ -373,7 +373,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmdChild.Parameters.AddWithValue("@ReturnType", str27Q4ReturnType)
-                cmdChild.Parameters.AddWithValue("@Sections", strSections & "%")
+                cmdChild.Parameters.AddWithValue("@Sections", strSections)
                 rdoChild = cmdChild.ExecuteReader
                 If rdoChild.Read Then
                     dblTotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 += Val(rdoChild.Item("TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4"))
@@ -386,7 +386,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmdChild.Parameters.AddWithValue("@ReturnType", str27Q4ReturnType)
-                cmdChild.Parameters.AddWithValue("@Sections", strSections & "%")
+                cmdChild.Parameters.AddWithValue("@Sections", strSections)
                 rdoChild = cmdChild.ExecuteReader
                 If rdoChild.Read Then
                     dblTotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 += Val(rdoChild.Item("TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5"))
@@ -399,7 +399,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmdChild.Parameters.AddWithValue("@ReturnType", str27Q4ReturnType)
-                cmdChild.Parameters.AddWithValue("@Sections", strSections & "%")
+                cmdChild.Parameters.AddWithValue("@Sections", strSections)
                 rdoChild = cmdChild.ExecuteReader
                 If rdoChild.Read Then
                     dblAmtOfTaxDeductedOutOf6 += Val(rdoChild.Item("AmtOfTaxDeductedOutOf6"))
@@ -412,7 +412,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmdChild.Parameters.AddWithValue("@ReturnType", str27Q4ReturnType)
-                cmdChild.Parameters.AddWithValue("@Sections", strSections & "%")
+                cmdChild.Parameters.AddWithValue("@Sections", strSections)
                 rdoChild = cmdChild.ExecuteReader
                 If rdoChild.Read Then
                     dblTotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 += Val(rdoChild.Item("TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7"))
@@ -425,7 +425,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmdChild.Parameters.AddWithValue("@ReturnType", str27Q4ReturnType)
-                cmdChild.Parameters.AddWithValue("@Sections", strSections & "%")
+                cmdChild.Parameters.AddWithValue("@Sections", strSections)
                 rdoChild = cmdChild.ExecuteReader
                 If rdoChild.Read Then
                     dblAmtOfTaxDeductedOn8 += Val(rdoChild.Item("AmtOfTaxDeductedOn8"))
@@ -438,7 +438,7 @@ Partial Public Class frmTDSReportFor3CD
                 cmdChild = New SqlCommand(strSQLQuery, cnTPTDS)
                 cmdChild.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmdChild.Parameters.AddWithValue("@ReturnType", str27Q4ReturnType)
-                cmdChild.Parameters.AddWithValue("@Sections", strSections & "%")
+                cmdChild.Parameters.AddWithValue("@Sections", strSections)
                 rdoChild = cmdChild.ExecuteReader
                 If rdoChild.Read Then
                     dblAmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 += Val(rdoChild.Item("AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8"))

@@ -32,11 +32,11 @@ Partial Public Class frmTDSReportFor3CDMySQL
         Dim dt As New DataTable
         Dim str As String
         Dim strSecIncludingNOP As String
-        ' The nature of payment narrows the prefix that SectionCode is matched against. Example:
-        ' section "ABC" with nature "01" gives "ABC-01", matched as "ABC-01%". With an empty or
-        ' Nothing nature the pattern is "ABC%", which takes every nature under that section.
+        ' The nature of payment narrows the pattern that SectionCode is matched against. Example:
+        ' section "ABC" with nature "01" gives "ABC-01%". With an empty or Nothing nature the
+        ' pattern is "ABC", which takes only that code, not a longer one such as "ABCD".
         If Not String.IsNullOrEmpty(strNatureOfPayment) Then
-            strSecIncludingNOP = strSection & "-" & strNatureOfPayment
+            strSecIncludingNOP = strSection & "-" & strNatureOfPayment & "%"
         Else
             strSecIncludingNOP = strSection
         End If
@@ -63,9 +63,9 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 ' as stored, or every Sum comes back 0 without any error.
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmd.Parameters.AddWithValue("@ReturnType", str26Q1ReturnType)
-                ' The trailing "%" makes this a prefix match. Any SectionCode that begins with the
-                ' pattern text is summed, not only an exact code.
-                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP & "%")
+                ' With a nature the pattern ends in "%", so every SectionCode that begins with the
+                ' section and nature is summed; without one only the exact code is.
+                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP)
                 ' An aggregate with no Group By returns exactly one row even when no row matches.
                 ' IfNull turns that empty Sum into 0, so Read succeeds and 0 is added.
                 myReader = cmd.ExecuteReader()
@@ -90,7 +90,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmd.Parameters.AddWithValue("@ReturnType", str26Q1ReturnType)
-                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP & "%")
+                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP)
                 myReader = cmd.ExecuteReader()
                 If myReader.Read Then
                     ' Rows with NULL TotalTaxDeducted count as zero tax through IfNull, so the > 0
@@ -111,7 +111,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmd.Parameters.AddWithValue("@ReturnType", str26Q1ReturnType)
-                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP & "%")
+                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP)
                 myReader = cmd.ExecuteReader()
                 If myReader.Read Then
                     dblTotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 = dblTotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 + Val(myReader.Item("TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5"))
@@ -130,7 +130,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmd.Parameters.AddWithValue("@ReturnType", str26Q1ReturnType)
-                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP & "%")
+                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP)
                 myReader = cmd.ExecuteReader()
                 If myReader.Read Then
                     dblAmtOfTaxDeductedOutOf6 = dblAmtOfTaxDeductedOutOf6 + Val(myReader.Item("AmtOfTaxDeductedOutOf6"))
@@ -148,7 +148,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmd.Parameters.AddWithValue("@ReturnType", str26Q1ReturnType)
-                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP & "%")
+                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP)
                 myReader = cmd.ExecuteReader()
                 If myReader.Read Then
                     dblTotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 = dblTotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 + Val(myReader.Item("TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7").ToString())
@@ -166,7 +166,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmd.Parameters.AddWithValue("@ReturnType", str26Q1ReturnType)
-                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP & "%")
+                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP)
                 myReader = cmd.ExecuteReader()
                 If myReader.Read Then
                     dblAmtOfTaxDeductedOn8 = dblAmtOfTaxDeductedOn8 + Val(myReader.Item("AmtOfTaxDeductedOn8"))
@@ -185,7 +185,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmd.Parameters.AddWithValue("@ReturnType", str26Q1ReturnType)
-                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP & "%")
+                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP)
                 myReader = cmd.ExecuteReader()
                 If myReader.Read Then
                     dblAmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 = dblAmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 + Val(myReader.Item("AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8"))
@@ -205,7 +205,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmd.Parameters.AddWithValue("@ReturnType", str26Q2ReturnType)
-                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP & "%")
+                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP)
                 myReader = cmd.ExecuteReader()
                 If myReader.Read Then
                     dblTotalAmtPaymentOrReceipt = dblTotalAmtPaymentOrReceipt + Val(myReader.Item("TotalAmtPaymentOrReceipt"))
@@ -221,7 +221,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmd.Parameters.AddWithValue("@ReturnType", str26Q2ReturnType)
-                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP & "%")
+                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP)
                 myReader = cmd.ExecuteReader()
                 If myReader.Read Then
                     dblTotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 = dblTotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 + Val(myReader.Item("TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4"))
@@ -237,7 +237,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmd.Parameters.AddWithValue("@ReturnType", str26Q2ReturnType)
-                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP & "%")
+                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP)
                 myReader = cmd.ExecuteReader()
                 If myReader.Read Then
                     dblTotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 = dblTotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 + Val(myReader.Item("TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5"))
@@ -253,7 +253,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmd.Parameters.AddWithValue("@ReturnType", str26Q2ReturnType)
-                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP & "%")
+                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP)
                 myReader = cmd.ExecuteReader()
                 If myReader.Read Then
                     dblAmtOfTaxDeductedOutOf6 = dblAmtOfTaxDeductedOutOf6 + Val(myReader.Item("AmtOfTaxDeductedOutOf6"))
@@ -269,7 +269,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmd.Parameters.AddWithValue("@ReturnType", str26Q2ReturnType)
-                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP & "%")
+                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP)
                 myReader = cmd.ExecuteReader()
                 If myReader.Read Then
                     dblTotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 = dblTotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 + Val(myReader.Item("TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7"))
@@ -285,7 +285,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmd.Parameters.AddWithValue("@ReturnType", str26Q2ReturnType)
-                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP & "%")
+                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP)
                 myReader = cmd.ExecuteReader()
                 If myReader.Read Then
                     dblAmtOfTaxDeductedOn8 = dblAmtOfTaxDeductedOn8 + Val(myReader.Item("AmtOfTaxDeductedOn8"))
@@ -301,7 +301,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmd.Parameters.AddWithValue("@ReturnType", str26Q2ReturnType)
-                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP & "%")
+                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP)
                 myReader = cmd.ExecuteReader()
                 If myReader.Read Then
                     dblAmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 = dblAmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 + Val(myReader.Item("AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8"))
@@ -320,7 +320,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmd.Parameters.AddWithValue("@ReturnType", str26Q3ReturnType)
-                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP & "%")
+                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP)
                 myReader = cmd.ExecuteReader()
                 If myReader.Read Then
                     dblTotalAmtPaymentOrReceipt = dblTotalAmtPaymentOrReceipt + Val(myReader.Item("TotalAmtPaymentOrReceipt"))
@@ -336,7 +336,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmd.Parameters.AddWithValue("@ReturnType", str26Q3ReturnType)
-                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP & "%")
+                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP)
                 myReader = cmd.ExecuteReader()
                 If myReader.Read Then
                     dblTotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 = dblTotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 + Val(myReader.Item("TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4"))
@@ -352,7 +352,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmd.Parameters.AddWithValue("@ReturnType", str26Q3ReturnType)
-                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP & "%")
+                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP)
                 myReader = cmd.ExecuteReader()
                 If myReader.Read Then
                     dblTotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 = dblTotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 + Val(myReader.Item("TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5"))
@@ -368,7 +368,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmd.Parameters.AddWithValue("@ReturnType", str26Q3ReturnType)
-                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP & "%")
+                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP)
                 myReader = cmd.ExecuteReader()
                 If myReader.Read Then
                     dblAmtOfTaxDeductedOutOf6 = dblAmtOfTaxDeductedOutOf6 + Val(myReader.Item("AmtOfTaxDeductedOutOf6"))
@@ -384,7 +384,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmd.Parameters.AddWithValue("@ReturnType", str26Q3ReturnType)
-                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP & "%")
+                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP)
                 myReader = cmd.ExecuteReader()
                 If myReader.Read Then
                     dblTotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 = dblTotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 + Val(myReader.Item("TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7"))
@@ -400,7 +400,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmd.Parameters.AddWithValue("@ReturnType", str26Q3ReturnType)
-                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP & "%")
+                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP)
                 myReader = cmd.ExecuteReader()
                 If myReader.Read Then
                     dblAmtOfTaxDeductedOn8 = dblAmtOfTaxDeductedOn8 + Val(myReader.Item("AmtOfTaxDeductedOn8"))
@@ -416,7 +416,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmd.Parameters.AddWithValue("@ReturnType", str26Q3ReturnType)
-                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP & "%")
+                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP)
                 myReader = cmd.ExecuteReader()
                 If myReader.Read Then
                     dblAmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 = dblAmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 + Val(myReader.Item("AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8"))
@@ -435,7 +435,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmd.Parameters.AddWithValue("@ReturnType", str26Q4ReturnType)
-                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP & "%")
+                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP)
                 myReader = cmd.ExecuteReader()
                 If myReader.Read Then
                     dblTotalAmtPaymentOrReceipt = dblTotalAmtPaymentOrReceipt + Val(myReader.Item("TotalAmtPaymentOrReceipt"))
@@ -451,7 +451,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmd.Parameters.AddWithValue("@ReturnType", str26Q4ReturnType)
-                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP & "%")
+                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP)
                 myReader = cmd.ExecuteReader()
                 If myReader.Read Then
                     dblTotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 = dblTotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 + Val(myReader.Item("TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4"))
@@ -467,7 +467,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmd.Parameters.AddWithValue("@ReturnType", str26Q4ReturnType)
-                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP & "%")
+                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP)
                 myReader = cmd.ExecuteReader()
                 If myReader.Read Then
                     dblTotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 = dblTotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 + Val(myReader.Item("TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5"))
@@ -483,7 +483,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmd.Parameters.AddWithValue("@ReturnType", str26Q4ReturnType)
-                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP & "%")
+                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP)
                 myReader = cmd.ExecuteReader()
                 If myReader.Read Then
                     dblAmtOfTaxDeductedOutOf6 = dblAmtOfTaxDeductedOutOf6 + Val(myReader.Item("AmtOfTaxDeductedOutOf6"))
@@ -499,7 +499,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmd.Parameters.AddWithValue("@ReturnType", str26Q4ReturnType)
-                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP & "%")
+                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP)
                 myReader = cmd.ExecuteReader()
                 If myReader.Read Then
                     dblTotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 = dblTotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 + Val(myReader.Item("TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7"))
@@ -515,7 +515,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmd.Parameters.AddWithValue("@ReturnType", str26Q4ReturnType)
-                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP & "%")
+                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP)
                 myReader = cmd.ExecuteReader()
                 If myReader.Read Then
                     dblAmtOfTaxDeductedOn8 = dblAmtOfTaxDeductedOn8 + Val(myReader.Item("AmtOfTaxDeductedOn8"))
@@ -531,7 +531,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 cmd = New MySqlCommand(str, cnTPTDSMySql)
                 cmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 cmd.Parameters.AddWithValue("@ReturnType", str26Q4ReturnType)
-                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP & "%")
+                cmd.Parameters.AddWithValue("@SectionCode", strSecIncludingNOP)
                 myReader = cmd.ExecuteReader()
                 If myReader.Read Then
                     dblAmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 = dblAmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 + Val(myReader.Item("AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8"))

@@ -10,7 +10,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
     ''' <summary>
     ''' Adds this section's Form 27Q figures from the four quarterly tables onto the form-level
     ''' totals. Nothing is reset here, so every call adds to whatever the totals already hold.
-    ''' Calling it twice for one section, or for two sections whose codes share a prefix, counts the
+    ''' Calling it twice for one section, or for two natures whose codes share a prefix, counts the
     ''' same rows twice. Example for one quarter with five live, matching rows. Reason starting A:
     ''' 1000 paid, 20 deducted. Reason starting B: 500 paid, 50 deducted. NULL reason: 300 paid, 30
     ''' deducted, ChallanRowNo 0. The other two rows carry a nonzero ChallanRowNo. The quarter adds
@@ -31,7 +31,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
         ' Len of Nothing is 0, so a Nothing nature behaves like an empty one and only the section
         ' goes into the pattern.
         If Len(strNatureOfPayment) > 0 Then
-            strSectionCode = strSection & "-" & strNatureOfPayment
+            strSectionCode = strSection & "-" & strNatureOfPayment & "%"
         Else
             strSectionCode = strSection
         End If
@@ -62,11 +62,10 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 sqlCmd = New MySqlCommand(strSQL, cnTPTDSMySql)
                 sqlCmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 sqlCmd.Parameters.AddWithValue("@ReturnType", str27Q1ReturnType)
-                ' The trailing % makes this a prefix match on SectionCode. Section "ABC" with
-                ' nature "01" gives "ABC-01%". With no nature it gives "ABC%", which matches every
-                ' nature under the section and any other code starting with those characters. A %
-                ' or _ inside the section or nature text also acts as a wildcard.
-                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode & "%")
+                ' Section "ABC" with nature "01" gives the prefix "ABC-01%". With no nature it
+                ' gives "ABC", which matches only that code. A % or _ inside the section or
+                ' nature text also acts as a wildcard.
+                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode)
                 ' A Connector/NET connection allows only one open reader at a time. Each reader is
                 ' closed before the next ExecuteReader on cnTPTDSMySql, and L0 closes one left
                 ' open by an error.
@@ -98,7 +97,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 sqlCmd = New MySqlCommand(strSQL, cnTPTDSMySql)
                 sqlCmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 sqlCmd.Parameters.AddWithValue("@ReturnType", str27Q1ReturnType)
-                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode & "%")
+                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode)
                 dtrMySql = sqlCmd.ExecuteReader
                 If dtrMySql.Read Then
                     dblTotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 = dblTotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 + Val(dtrMySql.Item("TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4"))
@@ -121,7 +120,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 sqlCmd = New MySqlCommand(strSQL, cnTPTDSMySql)
                 sqlCmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 sqlCmd.Parameters.AddWithValue("@ReturnType", str27Q1ReturnType)
-                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode & "%")
+                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode)
                 dtrMySql = sqlCmd.ExecuteReader
                 If dtrMySql.Read Then
                     dblTotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 = dblTotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 + Val(dtrMySql.Item("TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5"))
@@ -142,7 +141,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 sqlCmd = New MySqlCommand(strSQL, cnTPTDSMySql)
                 sqlCmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 sqlCmd.Parameters.AddWithValue("@ReturnType", str27Q1ReturnType)
-                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode & "%")
+                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode)
                 dtrMySql = sqlCmd.ExecuteReader
                 If dtrMySql.Read Then
                     dblAmtOfTaxDeductedOutOf6 = dblAmtOfTaxDeductedOutOf6 + Val(dtrMySql.Item("AmtOfTaxDeductedOutOf6"))
@@ -166,7 +165,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 sqlCmd = New MySqlCommand(strSQL, cnTPTDSMySql)
                 sqlCmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 sqlCmd.Parameters.AddWithValue("@ReturnType", str27Q1ReturnType)
-                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode & "%")
+                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode)
                 dtrMySql = sqlCmd.ExecuteReader
                 If dtrMySql.Read Then
                     dblTotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 = dblTotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 + Val(dtrMySql.Item("TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7"))
@@ -187,7 +186,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 sqlCmd = New MySqlCommand(strSQL, cnTPTDSMySql)
                 sqlCmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 sqlCmd.Parameters.AddWithValue("@ReturnType", str27Q1ReturnType)
-                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode & "%")
+                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode)
                 dtrMySql = sqlCmd.ExecuteReader
                 If dtrMySql.Read Then
                     dblAmtOfTaxDeductedOn8 = dblAmtOfTaxDeductedOn8 + Val(dtrMySql.Item("AmtOfTaxDeductedOn8"))
@@ -211,7 +210,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 sqlCmd = New MySqlCommand(strSQL, cnTPTDSMySql)
                 sqlCmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 sqlCmd.Parameters.AddWithValue("@ReturnType", str27Q1ReturnType)
-                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode & "%")
+                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode)
                 dtrMySql = sqlCmd.ExecuteReader
                 If dtrMySql.Read Then
                     dblAmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 = dblAmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 + Val(dtrMySql.Item("AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8"))
@@ -236,7 +235,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 sqlCmd = New MySqlCommand(strSQL, cnTPTDSMySql)
                 sqlCmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 sqlCmd.Parameters.AddWithValue("@ReturnType", str27Q2ReturnType)
-                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode & "%")
+                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode)
                 dtrMySql = sqlCmd.ExecuteReader
                 If dtrMySql.Read Then
                     dblTotalAmtPaymentOrReceipt = dblTotalAmtPaymentOrReceipt + Val(dtrMySql.Item("TotalAmtPaymentOrReceipt"))
@@ -257,7 +256,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 sqlCmd = New MySqlCommand(strSQL, cnTPTDSMySql)
                 sqlCmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 sqlCmd.Parameters.AddWithValue("@ReturnType", str27Q2ReturnType)
-                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode & "%")
+                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode)
                 dtrMySql = sqlCmd.ExecuteReader
                 If dtrMySql.Read Then
                     dblTotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 = dblTotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 + Val(dtrMySql.Item("TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4"))
@@ -278,7 +277,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 sqlCmd = New MySqlCommand(strSQL, cnTPTDSMySql)
                 sqlCmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 sqlCmd.Parameters.AddWithValue("@ReturnType", str27Q2ReturnType)
-                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode & "%")
+                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode)
                 dtrMySql = sqlCmd.ExecuteReader
                 If dtrMySql.Read Then
                     dblTotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 = dblTotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 + Val(dtrMySql.Item("TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5"))
@@ -298,7 +297,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 sqlCmd = New MySqlCommand(strSQL, cnTPTDSMySql)
                 sqlCmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 sqlCmd.Parameters.AddWithValue("@ReturnType", str27Q2ReturnType)
-                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode & "%")
+                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode)
                 dtrMySql = sqlCmd.ExecuteReader
                 If dtrMySql.Read Then
                     dblAmtOfTaxDeductedOutOf6 = dblAmtOfTaxDeductedOutOf6 + Val(dtrMySql.Item("AmtOfTaxDeductedOutOf6"))
@@ -319,7 +318,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 sqlCmd = New MySqlCommand(strSQL, cnTPTDSMySql)
                 sqlCmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 sqlCmd.Parameters.AddWithValue("@ReturnType", str27Q2ReturnType)
-                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode & "%")
+                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode)
                 dtrMySql = sqlCmd.ExecuteReader
                 If dtrMySql.Read Then
                     dblTotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 = dblTotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 + Val(dtrMySql.Item("TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7"))
@@ -339,7 +338,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 sqlCmd = New MySqlCommand(strSQL, cnTPTDSMySql)
                 sqlCmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 sqlCmd.Parameters.AddWithValue("@ReturnType", str27Q2ReturnType)
-                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode & "%")
+                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode)
                 dtrMySql = sqlCmd.ExecuteReader
                 If dtrMySql.Read Then
                     dblAmtOfTaxDeductedOn8 = dblAmtOfTaxDeductedOn8 + Val(dtrMySql.Item("AmtOfTaxDeductedOn8"))
@@ -359,7 +358,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 sqlCmd = New MySqlCommand(strSQL, cnTPTDSMySql)
                 sqlCmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 sqlCmd.Parameters.AddWithValue("@ReturnType", str27Q2ReturnType)
-                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode & "%")
+                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode)
                 dtrMySql = sqlCmd.ExecuteReader
                 If dtrMySql.Read Then
                     dblAmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 = dblAmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 + Val(dtrMySql.Item("AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8"))
@@ -383,7 +382,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 sqlCmd = New MySqlCommand(strSQL, cnTPTDSMySql)
                 sqlCmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 sqlCmd.Parameters.AddWithValue("@ReturnType", str27Q3ReturnType)
-                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode & "%")
+                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode)
                 dtrMySql = sqlCmd.ExecuteReader
                 If dtrMySql.Read Then
                     dblTotalAmtPaymentOrReceipt = dblTotalAmtPaymentOrReceipt + Val(dtrMySql.Item("TotalAmtPaymentOrReceipt"))
@@ -404,7 +403,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 sqlCmd = New MySqlCommand(strSQL, cnTPTDSMySql)
                 sqlCmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 sqlCmd.Parameters.AddWithValue("@ReturnType", str27Q3ReturnType)
-                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode & "%")
+                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode)
                 dtrMySql = sqlCmd.ExecuteReader
                 If dtrMySql.Read Then
                     dblTotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 = dblTotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 + Val(dtrMySql.Item("TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4"))
@@ -425,7 +424,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 sqlCmd = New MySqlCommand(strSQL, cnTPTDSMySql)
                 sqlCmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 sqlCmd.Parameters.AddWithValue("@ReturnType", str27Q3ReturnType)
-                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode & "%")
+                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode)
                 dtrMySql = sqlCmd.ExecuteReader
                 If dtrMySql.Read Then
                     dblTotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 = dblTotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 + Val(dtrMySql.Item("TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5"))
@@ -445,7 +444,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 sqlCmd = New MySqlCommand(strSQL, cnTPTDSMySql)
                 sqlCmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 sqlCmd.Parameters.AddWithValue("@ReturnType", str27Q3ReturnType)
-                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode & "%")
+                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode)
                 dtrMySql = sqlCmd.ExecuteReader
                 If dtrMySql.Read Then
                     dblAmtOfTaxDeductedOutOf6 = dblAmtOfTaxDeductedOutOf6 + Val(dtrMySql.Item("AmtOfTaxDeductedOutOf6"))
@@ -466,7 +465,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 sqlCmd = New MySqlCommand(strSQL, cnTPTDSMySql)
                 sqlCmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 sqlCmd.Parameters.AddWithValue("@ReturnType", str27Q3ReturnType)
-                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode & "%")
+                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode)
                 dtrMySql = sqlCmd.ExecuteReader
                 If dtrMySql.Read Then
                     dblTotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 = dblTotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 + Val(dtrMySql.Item("TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7"))
@@ -486,7 +485,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 sqlCmd = New MySqlCommand(strSQL, cnTPTDSMySql)
                 sqlCmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 sqlCmd.Parameters.AddWithValue("@ReturnType", str27Q3ReturnType)
-                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode & "%")
+                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode)
                 dtrMySql = sqlCmd.ExecuteReader
                 If dtrMySql.Read Then
                     dblAmtOfTaxDeductedOn8 = dblAmtOfTaxDeductedOn8 + Val(dtrMySql.Item("AmtOfTaxDeductedOn8"))
@@ -506,7 +505,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 sqlCmd = New MySqlCommand(strSQL, cnTPTDSMySql)
                 sqlCmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 sqlCmd.Parameters.AddWithValue("@ReturnType", str27Q3ReturnType)
-                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode & "%")
+                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode)
                 dtrMySql = sqlCmd.ExecuteReader
                 If dtrMySql.Read Then
                     dblAmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 = dblAmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 + Val(dtrMySql.Item("AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8"))
@@ -530,7 +529,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 sqlCmd = New MySqlCommand(strSQL, cnTPTDSMySql)
                 sqlCmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 sqlCmd.Parameters.AddWithValue("@ReturnType", str27Q4ReturnType)
-                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode & "%")
+                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode)
                 dtrMySql = sqlCmd.ExecuteReader
                 If dtrMySql.Read Then
                     dblTotalAmtPaymentOrReceipt = dblTotalAmtPaymentOrReceipt + Val(dtrMySql.Item("TotalAmtPaymentOrReceipt"))
@@ -551,7 +550,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 sqlCmd = New MySqlCommand(strSQL, cnTPTDSMySql)
                 sqlCmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 sqlCmd.Parameters.AddWithValue("@ReturnType", str27Q4ReturnType)
-                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode & "%")
+                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode)
                 dtrMySql = sqlCmd.ExecuteReader
                 If dtrMySql.Read Then
                     dblTotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 = dblTotalAmtOnWhichTaxRequiredToBeDeductedOutOf4 + Val(dtrMySql.Item("TotalAmtOnWhichTaxRequiredToBeDeductedOutOf4"))
@@ -572,7 +571,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 sqlCmd = New MySqlCommand(strSQL, cnTPTDSMySql)
                 sqlCmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 sqlCmd.Parameters.AddWithValue("@ReturnType", str27Q4ReturnType)
-                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode & "%")
+                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode)
                 dtrMySql = sqlCmd.ExecuteReader
                 If dtrMySql.Read Then
                     dblTotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 = dblTotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5 + Val(dtrMySql.Item("TotalAmtOnWhichTaxDeductedAtSpecifiedRateOutOf5"))
@@ -592,7 +591,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 sqlCmd = New MySqlCommand(strSQL, cnTPTDSMySql)
                 sqlCmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 sqlCmd.Parameters.AddWithValue("@ReturnType", str27Q4ReturnType)
-                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode & "%")
+                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode)
                 dtrMySql = sqlCmd.ExecuteReader
                 If dtrMySql.Read Then
                     dblAmtOfTaxDeductedOutOf6 = dblAmtOfTaxDeductedOutOf6 + Val(dtrMySql.Item("AmtOfTaxDeductedOutOf6"))
@@ -613,7 +612,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 sqlCmd = New MySqlCommand(strSQL, cnTPTDSMySql)
                 sqlCmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 sqlCmd.Parameters.AddWithValue("@ReturnType", str27Q4ReturnType)
-                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode & "%")
+                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode)
                 dtrMySql = sqlCmd.ExecuteReader
                 If dtrMySql.Read Then
                     dblTotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 = dblTotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7 + Val(dtrMySql.Item("TotalAmtOnWhichTaxDeductedLessThanSpecifiedRateOutOf7"))
@@ -633,7 +632,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 sqlCmd = New MySqlCommand(strSQL, cnTPTDSMySql)
                 sqlCmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 sqlCmd.Parameters.AddWithValue("@ReturnType", str27Q4ReturnType)
-                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode & "%")
+                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode)
                 dtrMySql = sqlCmd.ExecuteReader
                 If dtrMySql.Read Then
                     dblAmtOfTaxDeductedOn8 = dblAmtOfTaxDeductedOn8 + Val(dtrMySql.Item("AmtOfTaxDeductedOn8"))
@@ -653,7 +652,7 @@ Partial Public Class frmTDSReportFor3CDMySQL
                 sqlCmd = New MySqlCommand(strSQL, cnTPTDSMySql)
                 sqlCmd.Parameters.AddWithValue("@AssesseeNo", lblAssesseeNo.Text)
                 sqlCmd.Parameters.AddWithValue("@ReturnType", str27Q4ReturnType)
-                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode & "%")
+                sqlCmd.Parameters.AddWithValue("@SectionCode", strSectionCode)
                 dtrMySql = sqlCmd.ExecuteReader
                 If dtrMySql.Read Then
                     dblAmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 = dblAmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8 + Val(dtrMySql.Item("AmtOfTaxDeductedNotDepositedToCentralGovtOutOf6and8"))

@@ -210,6 +210,47 @@ Public Class ReportTests
         End Try
     End Sub
 
+    ''' <summary>A 94B row and a 94BB row of Q1 saved through Form 140: the 194B line sums only its own row.</summary>
+    <Fact>
+    Public Sub TDSReportFor3CDKeepsThe194BBRowOutOfThe194BLine()
+        Dim no = Deductor.Selected()
+        Returns.Clear(no)
+        Ui.Messages.Clear()
+        Ui.Run(Sub()
+                   Click(Ctl(Of Label)(DefaultForm("frmAssesseeIndex"), "lbl26Q1"))
+                   Dim f = Deductor.Child("frm140_NonSalaryTDS")
+                   Dim sheet = Field(Of SheetView)(f, "sprEntry_Sheet1")
+                   For Each entry In {("Lottery-94B", 40000), ("Horse race-94BB", 10000)}
+                       sheet.Cells(2, 1).Value = "SUPPLIER ONE"
+                       sheet.Cells(4, 5).Value = "AAAPS1234S"
+                       sheet.Cells(0, 1).Value = "15/05/2026"
+                       sheet.Cells(1, 1).Value = "15/05/2026"
+                       sheet.Cells(3, 1).Value = entry.Item1
+                       sheet.Cells(4, 1).Value = entry.Item2
+                       sheet.Cells(3, 3).Value = entry.Item2 \ 50
+                       sheet.Cells(0, 5).Value = entry.Item2 \ 50
+                       sheet.Cells(6, 3).Value = "Y"
+                       Ctl(Of Button)(f, "btnF5").PerformClick()
+                   Next
+               End Sub)
+        Deductor.CloseChildren()
+        TickQuarters()
+        Try
+            Menu("TDSReportFor3CDToolStripMenuItem7")
+            Dim rows = Ui.Run(Function()
+                                  Dim f = DefaultForm("frmTDSReportFor3CDMySQL")
+                                  Ctl(Of ComboBox)(f, "cboReportType").SelectedIndex = 0
+                                  Ctl(Of ComboBox)(f, "cboGenerateFrom").SelectedIndex = 0
+                                  Ctl(Of Button)(f, "btnGenerateTDSSummaryReport").PerformClick()
+                                  Dim sheet = Field(Of SheetView)(f, "sprTDSReport_Sheet1")
+                                  Return Enumerable.Range(0, sheet.RowCount).Select(Function(r) sheet.Cells(r, 1).Text & "," & CStr(Val(sheet.Cells(r, 3).Value))).ToList()
+                              End Function)
+            Assert.True(rows.Contains("194B,40000") And rows.Contains("194BB,10000"), String.Join(" | ", Ui.Messages) & " | " & String.Join(" | ", rows))
+        Finally
+            Deductor.CloseChildren()
+        End Try
+    End Sub
+
     ' The client list ticks the quarters saved, which the reports' status grids take.
     Private Shared Sub TickQuarters()
         Ui.Run(Sub()
