@@ -27,7 +27,7 @@ Public Class frmMerge
 
     ''' <summary>
     ''' Appends all pages of File1 to File5, in that order, into outPdf, replacing that file. File1
-    ''' and File2 are always opened. File3 to File5 are skipped when empty.
+    ''' is always opened. File2 to File5 are skipped when empty.
     ''' </summary>
     Public Shared Sub ExtractAndMergePdfPages(File1 As String, File2 As String, File3 As String, File4 As String, File5 As String, outPdf As String)
         Dim fileName As String = String.Empty
@@ -59,15 +59,17 @@ Public Class frmMerge
             Next
             reader.Close()
 
-            fileName = File2
-            reader = New PdfReader(fileName)
-            pages = reader.NumberOfPages
-            pdfDocument.SetPageSize(reader.GetPageSizeWithRotation(1))
-            For currentPageNumber = 1 To pages
-                importedPage = writer.GetImportedPage(reader, currentPageNumber)
-                writer.AddPage(importedPage)
-            Next
-            reader.Close()
+            If File2 <> "" Then
+                fileName = File2
+                reader = New PdfReader(fileName)
+                pages = reader.NumberOfPages
+                pdfDocument.SetPageSize(reader.GetPageSizeWithRotation(1))
+                For currentPageNumber = 1 To pages
+                    importedPage = writer.GetImportedPage(reader, currentPageNumber)
+                    writer.AddPage(importedPage)
+                Next
+                reader.Close()
+            End If
 
             If File3 <> "" Then
                 fileName = File3

@@ -106,6 +106,17 @@ Public Class MergeTests
     End Sub
 
     <Fact>
+    Public Sub CreateMergedForm16_PanWithoutPartBMergesPartAWith12BA()
+        Dim merged = FillFolders()
+        MakePdf(Path.Combine(root, "12BA", "Form12BA_CCCPC3333C.pdf"), 1)
+
+        Press("btnCreateMergeForm16")
+
+        Assert.Equal({"Form 16 Merge Successfully"}, Ui.Messages)
+        Assert.Equal(2, PageCount(Path.Combine(merged, "CCCPC3333C.pdf")))
+    End Sub
+
+    <Fact>
     Public Sub DigitallySign_SignsEveryPageOfEveryMergedFile()
         Dim merged = FillFolders()
         Dim signed = Folder("Signed")
