@@ -49,6 +49,7 @@ Partial Public Class MDIParent1
             Application.DoEvents()
         Loop
         Do Until webMain.ReadyState = tagREADYSTATE.READYSTATE_COMPLETE
+            Application.DoEvents()
         Loop
 
         If Len(Microsoft.VisualBasic.Right(Trim(lblTPCRN.Text), 10)) = 10 Then
