@@ -202,9 +202,10 @@ L1:
     Public Sub CheckAnnualSalaryTDSTransactionTable(Optional strTabName As String = "")
         On Error GoTo L1
         Dim strsql As String
-        ' One table per financial year, named from lblFY, so lblFY must be filled before Load runs
-        ' or the name ends in an empty suffix.
-        Dim strTableName As String = "TDS_AnnualSalaryTDSTransaction_" & lblFY.Text
+        ' One table per financial year, named from lblFY (on MySQL with "_" for its "-", as the
+        ' 24Q return reads it), so lblFY must be filled before Load runs or the name ends in an
+        ' empty suffix.
+        Dim strTableName As String = "TDS_AnnualSalaryTDSTransaction_" & IIf(blnIsMySql, lblFY.Text.Replace("-", "_"), lblFY.Text)
         If blnIsMySql = False Then
             strsql = "Select * from sys.Tables where name ='" & strTableName & "'"
             Dim dtrT As SqlDataReader
@@ -290,35 +291,34 @@ L1:
                 RunSqlResumeNext(strsql)
 
             Else
-                strsql = "CREATE TABLE [dbo].[" & strTableName & "]([ID] [bigint] IDENTITY(1,1) NOT NULL," &
-                    "[AssesseeNo] [bigint] NULL,[ReturnType] [nvarchar](10) NULL,[UpdationMode] [nvarchar](10) NULL," &
-                    "[EmployeeName] [nvarchar](150) NULL,[Category] [nvarchar](20) NULL,[PAN] [nvarchar](20) NULL," &
-                    "[Designation] [nvarchar](50) NULL,[PeriodFrom] [nvarchar](20) NULL,[PeriodTo] [nvarchar](20) NULL," &
-                    "[SalaryAndAllow] [float] NULL,[Perquisites] [float] NULL,[ProfitInLieu] [float] NULL," &
-                    "[Allow10] [float] NULL,[CurrEmplrTaxableAmt] [float] NULL,[PrevEmplrTaxableAmt] [float] NULL," &
-                    "[TotalSalaryIncome] [float] NULL,[EntertainmentTax] [float] NULL,[ProfTax] [float] NULL," &
-                    "[OtherIncome] [float] NULL,[GrossTotalIncome] [float] NULL,[Ded80CCE] [float] NULL," &
-                    "[Ded80CCG] [float] NULL,[DedChapVIA] [float] NULL,[TotalTaxableIncome] [float] NULL," &
-                    "[TaxOnIncome] [float] NULL,[Rebate87A] [float] NULL,[TaxAfterRebate] [float] NULL," &
-                    "[Surcharge] [float] NULL,[EduCess] [float] NULL,[TotalTaxPayable] [float] NULL," &
-                    "[Relief89] [float] NULL,[TaxAfterRelief] [float] NULL,[TDSCurrEmployer] [float] NULL," &
-                    "[TDSPrevEmployer] [float] NULL,[TotalTDS] [float] NULL,[ExcessShortfall] [float] NULL," &
-                    "[WhetherHigherRate] [nvarchar](10) NULL,[Branch] [nvarchar](50) NULL,[PANFlag] [nvarchar](10) NULL," &
-                    "[PANCounter] [nvarchar](10) NULL,[LastGrossTotalIncome] [float] NULL,[SalDetRecNo] [bigint] NULL," &
-                    "[WhetherHRAClaim] [nvarchar](3) NULL," &
-                    "[PANOfLandlord1] [nvarchar](20) NULL,[NameOfLandlord1] [nvarchar](max) NULL," &
-                    "[PANOfLandlord2] [nvarchar](20) NULL,[NameOfLandlord2] [nvarchar](max) NULL," &
-                    "[WhetherInterestPaidToLender] [nvarchar](3) NULL," &
-                    "[PANOfLender1] [nvarchar](20) NULL,[NameOfLender1] [nvarchar](max) NULL," &
-                    "[PANOfLender2] [nvarchar](20) NULL,[NameOfLender2] [nvarchar](max) NULL," &
-                    "[WhetherContributionsPaidByTrusteesSuperannuationFund] [nvarchar](3) NULL," &
-                    "[NameOfSuperannuationFund] [nvarchar](max) NULL," &
-                    "[DateFromWhichContributed] [nvarchar](20) NULL,[DateToWhichContributed] [nvarchar](20) NULL," &
-                    "[AmountOfContributionRepaid] [float] NULL,[AverageRateOfDeductionOfTax] [float] NULL," &
-                    "[AmountOfTaxDeductedOnSuperannuationFund] [float] NULL," &
-                    "[GrossTotalIncomeIncludingContribution] [float] NULL," &
-                    "CONSTRAINT [PK_" & strTableName & "] PRIMARY KEY CLUSTERED ([ID] ASC  )" &
-                    "WITH (PAD_INDEX  = OFF, STATISTICS_NORECOMPUTE  = OFF, IGNORE_DUP_KEY = OFF, ALLOW_ROW_LOCKS  = ON, ALLOW_PAGE_LOCKS  = ON) ON [PRIMARY]) ON [PRIMARY]"
+                strsql = "CREATE TABLE `" & strTableName & "`(ID bigint NOT NULL AUTO_INCREMENT," &
+                    "AssesseeNo bigint NULL,ReturnType nvarchar(10) NULL,UpdationMode nvarchar(10) NULL," &
+                    "EmployeeName nvarchar(150) NULL,Category nvarchar(20) NULL,PAN nvarchar(20) NULL," &
+                    "Designation nvarchar(50) NULL,PeriodFrom nvarchar(20) NULL,PeriodTo nvarchar(20) NULL," &
+                    "SalaryAndAllow Double NULL,Perquisites Double NULL,ProfitInLieu Double NULL," &
+                    "Allow10 Double NULL,CurrEmplrTaxableAmt Double NULL,PrevEmplrTaxableAmt Double NULL," &
+                    "TotalSalaryIncome Double NULL,EntertainmentTax Double NULL,ProfTax Double NULL," &
+                    "OtherIncome Double NULL,GrossTotalIncome Double NULL,Ded80CCE Double NULL," &
+                    "Ded80CCG Double NULL,DedChapVIA Double NULL,TotalTaxableIncome Double NULL," &
+                    "TaxOnIncome Double NULL,Rebate87A Double NULL,TaxAfterRebate Double NULL," &
+                    "Surcharge Double NULL,EduCess Double NULL,TotalTaxPayable Double NULL," &
+                    "Relief89 Double NULL,TaxAfterRelief Double NULL,TDSCurrEmployer Double NULL," &
+                    "TDSPrevEmployer Double NULL,TotalTDS Double NULL,ExcessShortfall Double NULL," &
+                    "WhetherHigherRate nvarchar(10) NULL,Branch nvarchar(50) NULL,PANFlag nvarchar(10) NULL," &
+                    "PANCounter nvarchar(10) NULL,LastGrossTotalIncome Double NULL,SalDetRecNo bigint NULL," &
+                    "WhetherHRAClaim nvarchar(3) NULL," &
+                    "PANOfLandlord1 nvarchar(20) NULL,NameOfLandlord1 nvarchar(500) NULL," &
+                    "PANOfLandlord2 nvarchar(20) NULL,NameOfLandlord2 nvarchar(500) NULL," &
+                    "WhetherInterestPaidToLender nvarchar(3) NULL," &
+                    "PANOfLender1 nvarchar(20) NULL,NameOfLender1 nvarchar(500) NULL," &
+                    "PANOfLender2 nvarchar(20) NULL,NameOfLender2 nvarchar(500) NULL," &
+                    "WhetherContributionsPaidByTrusteesSuperannuationFund nvarchar(3) NULL," &
+                    "NameOfSuperannuationFund nvarchar(500) NULL," &
+                    "DateFromWhichContributed nvarchar(20) NULL,DateToWhichContributed nvarchar(20) NULL," &
+                    "AmountOfContributionRepaid Double NULL,AverageRateOfDeductionOfTax Double NULL," &
+                    "AmountOfTaxDeductedOnSuperannuationFund Double NULL," &
+                    "GrossTotalIncomeIncludingContribution Double NULL," &
+                    "PRIMARY KEY (ID))"
 
                 RunSql(strsql)
             End If

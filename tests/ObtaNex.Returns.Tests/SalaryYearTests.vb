@@ -92,6 +92,25 @@ Public Class SalaryYearTests
         Assert.Equal(0L, CLng(Sql("Select Count(*) From `TDS_AnnualSalaryTDSTransaction_" & fy.Replace("-", "_") & "` Where AssesseeNo=" & no)))
     End Sub
 
+    ' A year before 2018-2019 opens the older computation (F12), which makes the year's table on MySQL.
+    <Fact>
+    Public Sub AnnualComputationBefore2018_MakesTheYearsTable()
+        NewAssessee()
+        Sql("Drop Table If Exists TDS_AnnualSalaryTDSTransaction_2017_2018")
+        Ui.Run(Sub() Click(List(), "lbl24Q4_Click"))
+        Dim q4 = OpenForm("frmSalaryTDSComputation")
+        Ui.Run(Sub()
+                   Field(Of Control)(q4, "lblFY").Text = "2017-2018"
+                   Click(q4, "btnF12_Click")
+               End Sub)
+        Dim annual = OpenForm("frmAnnualSalaryComputation")
+        Ui.Run(Sub()
+                   annual.Close()
+                   q4.Close()
+               End Sub)
+        Assert.Equal(1L, CLng(Sql("Select Count(*) From information_schema.columns Where table_name='TDS_AnnualSalaryTDSTransaction_2017_2018' And column_name='WhetherHRAClaim'")))
+    End Sub
+
     ' Delete All in one deductor's computation leaves another deductor's year alone.
     <Fact>
     Public Sub AnnualComputation_DeleteAllKeepsOtherDeductorsRows()
