@@ -297,17 +297,17 @@ PROC_ERR:
         rsCertHeaderRow.Item("CitCity") = Trim((FVUFields(24)))
         rsCertHeaderRow.Item("CITPin") = Trim((FVUFields(25)))
         If Len(FVUFields(26)) > 5 Then
-            ' The portal date is read as yyyyMMdd and rearranged, so "20240401" becomes
-            ' "01/04/2024" before CDate. CDate reads that string in the current culture's date
-            ' order.
-            rsCertHeaderRow.Item("PeriodFrom") = CDate(Microsoft.VisualBasic.Right(Trim((FVUFields(26))), 2) & "/" & Microsoft.VisualBasic.Mid(Trim((FVUFields(26))), 5, 2) & "/" & Microsoft.VisualBasic.Left(Trim((FVUFields(26))), 4)).ToString("dd-MMM-yyyy")
+            ' The portal date is read as yyyyMMdd (or yyyy-MM-dd, its dashes dropped for the
+            ' month) and rearranged, so "20240401" becomes "01/04/2024" before CDate. CDate reads
+            ' that string in the current culture's date order.
+            rsCertHeaderRow.Item("PeriodFrom") = CDate(Microsoft.VisualBasic.Right(Trim((FVUFields(26))), 2) & "/" & Microsoft.VisualBasic.Mid(Replace(Trim(FVUFields(26)), "-", ""), 5, 2) & "/" & Microsoft.VisualBasic.Left(Trim((FVUFields(26))), 4)).ToString("dd-MMM-yyyy")
         Else
             ' When the period is missing (length 5 or less), the financial year bounds are used.
             ' For FY "2023-2024" that gives 01-04-2023 to 31-03-2024.
             rsCertHeaderRow.Item("PeriodFrom") = "01-04-" & frmAssesseeIndex.cboFY.Text.Substring(0, 4)
         End If
         If Len(FVUFields(27)) > 5 Then
-            rsCertHeaderRow.Item("PeriodTo") = CDate(Microsoft.VisualBasic.Right(Trim(FVUFields(27)), 2) & "/" & Microsoft.VisualBasic.Mid(Trim((FVUFields(27))), 5, 2) & "/" & Microsoft.VisualBasic.Left(Trim((FVUFields(27))), 4)).ToString("dd-MMM-yyyy")
+            rsCertHeaderRow.Item("PeriodTo") = CDate(Microsoft.VisualBasic.Right(Trim(FVUFields(27)), 2) & "/" & Microsoft.VisualBasic.Mid(Replace(Trim(FVUFields(27)), "-", ""), 5, 2) & "/" & Microsoft.VisualBasic.Left(Trim((FVUFields(27))), 4)).ToString("dd-MMM-yyyy")
 
         Else
             rsCertHeaderRow.Item("PeriodTo") = "31-03-" & Microsoft.VisualBasic.Right(frmAssesseeIndex.cboFY.Text, 4)

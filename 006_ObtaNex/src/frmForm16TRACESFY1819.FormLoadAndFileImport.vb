@@ -326,9 +326,9 @@ err_import:
         dtrow("CITPin") = Trim(FVUFields(25))                  '2 CIT Details
 
         If IsDate(FVUFields(26)) Then
-            ' The field is rearranged into day/month/year from characters 7-8, 5-6 and 1-4, then
-            ' stored as dd-MMM-yyyy.
-            dtrow("PeriodFrom") = CDate(Strings.Right(Trim(FVUFields(26)), 2) & "/" & Mid(Trim(FVUFields(26)), 5, 2) & "/" & Strings.Left(Trim(FVUFields(26)), 4)).ToString("dd-MMM-yyyy")
+            ' The field is rearranged into day/month/year from its last two characters, characters
+            ' 6-7 and 1-4 (a delimited yyyy-MM-dd), then stored as dd-MMM-yyyy.
+            dtrow("PeriodFrom") = CDate(Strings.Right(Trim(FVUFields(26)), 2) & "/" & Mid(Trim(FVUFields(26)), 6, 2) & "/" & Strings.Left(Trim(FVUFields(26)), 4)).ToString("dd-MMM-yyyy")
         Else
             ' The fallback gives the start of the financial year from the selected FY in
             ' dd-MM-yyyy, e.g. "2018-2019" gives "01-04-2018".
@@ -336,7 +336,7 @@ err_import:
         End If
 
         If IsDate(FVUFields(27)) Then
-            dtrow("PeriodTo") = CDate(Strings.Right(Trim(FVUFields(27)), 2) & "/" & Mid(Trim(FVUFields(27)), 5, 2) & "/" & Strings.Left(Trim(FVUFields(27)), 4)).ToString("dd-MMM-yyyy")
+            dtrow("PeriodTo") = CDate(Strings.Right(Trim(FVUFields(27)), 2) & "/" & Mid(Trim(FVUFields(27)), 6, 2) & "/" & Strings.Left(Trim(FVUFields(27)), 4)).ToString("dd-MMM-yyyy")
         Else
             ' The fallback gives the end of the financial year, e.g. "2018-2019" gives
             ' "31-03-2019".
