@@ -985,14 +985,22 @@ EndProc:
 CatchError:
         MsgBox("Error at frmForm131_16A : GenerateFrom26Q " & vbCrLf & Err.Description, vbInformation)
         ' The certificates deleted above are put back, as the new ones were not saved.
+        RestoreDeletedCertificates(dtOldSummary, dtOldAnnexureI, dtOldAnnexureII, dtOld16A)
+        Resume EndProc
+
+    End Sub
+
+    ''' <summary>
+    ''' Puts back the certificate rows a generation route read before its deletes. Nothing is done
+    ''' when dtOld16A is Nothing: the deletes have not run, or the new certificates were saved.
+    ''' </summary>
+    Private Sub RestoreDeletedCertificates(ByVal dtOldSummary As DataTable, ByVal dtOldAnnexureI As DataTable, ByVal dtOldAnnexureII As DataTable, ByVal dtOld16A As DataTable)
         If Not dtOld16A Is Nothing Then
             Connect.RestoreRows("Select * From TDS_Form16A_PaymentSummary", dtOldSummary)
             Connect.RestoreRows("Select * From TDS_Form16A_AnnexureI", dtOldAnnexureI)
             Connect.RestoreRows("Select * From TDS_Form16A_AnnexureII", dtOldAnnexureII)
             Connect.RestoreRows("Select * From TDS_Form16A", dtOld16A)
         End If
-        Resume EndProc
-
     End Sub
 
 End Class

@@ -761,12 +761,7 @@ ExitProcedure:
 err_Renamed:
         MsgBox("Error at frmForm131_16A : GenerateFromNonResidentTDSComputation " & vbNewLine & Err.Description, vbInformation)
         ' The certificates deleted above are put back, as the new ones were not saved.
-        If Not dtOld16A Is Nothing Then
-            Connect.RestoreRows("Select * From TDS_Form16A_PaymentSummary", dtOldSummary)
-            Connect.RestoreRows("Select * From TDS_Form16A_AnnexureI", dtOldAnnexureI)
-            Connect.RestoreRows("Select * From TDS_Form16A_AnnexureII", dtOldAnnexureII)
-            Connect.RestoreRows("Select * From TDS_Form16A", dtOld16A)
-        End If
+        RestoreDeletedCertificates(dtOldSummary, dtOldAnnexureI, dtOldAnnexureII, dtOld16A)
         Resume ExitProcedure
     End Sub
 
