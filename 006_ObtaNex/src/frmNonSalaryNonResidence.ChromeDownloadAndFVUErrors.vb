@@ -60,7 +60,7 @@ Partial Public Class frmNonSalaryNonResidence
         autoForChrome.PerformsendKeysByName("TAN_TO_DT_DD", Strings.Left(strForQuarter, 2))
         autoForChrome.PerformsendKeysByName("TAN_TO_DT_YY", Strings.Right(strForQuarter, 4))
         autoForChrome.PerformDropdownselectByValueByName("TAN_TO_DT_MM", Mid(strForQuarter, 4, 2))
-        autoForChrome.PerformButtonClickByName("TAN_TO_DT_YY")
+        autoForChrome.PerformButtonClickByName("DOWLOADFILE")
         autoForChrome.DisposeForDriver(strWebbrowser)
 ExitHere:
         Exit Sub

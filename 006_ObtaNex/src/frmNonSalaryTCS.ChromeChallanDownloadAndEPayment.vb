@@ -208,7 +208,7 @@ L1:
         objDriver1.PerformsendKeysByName("TAN_TO_DT_DD", Microsoft.VisualBasic.Left(ToDate, 2))
         objDriver1.PerformsendKeysByName("TAN_TO_DT_YY", Microsoft.VisualBasic.Right(ToDate, 4))
         objDriver1.PerformDropdownselectByValueByName("TAN_TO_DT_MM", Mid(ToDate, 4, 2))
-        objDriver1.PerformButtonClickByName("TAN_TO_DT_YY")
+        objDriver1.PerformButtonClickByName("DOWLOADFILE")
         objDriver1.DisposeForDriver(strWebbrowser)
 L0:
         Exit Sub

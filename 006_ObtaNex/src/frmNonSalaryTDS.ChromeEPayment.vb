@@ -211,7 +211,7 @@ L1:
         dr.PerformsendKeysByName("TAN_TO_DT_DD", Microsoft.VisualBasic.Left(sTODate, 2))
         dr.PerformsendKeysByName("TAN_TO_DT_YY", Microsoft.VisualBasic.Right(sTODate, 4))
         dr.PerformDropdownselectByValueByName("TAN_TO_DT_MM", Microsoft.VisualBasic.Mid(sTODate, 4, 2))
-        dr.PerformButtonClickByName("TAN_TO_DT_YY")
+        dr.PerformButtonClickByName("DOWLOADFILE")
 
         dr.DisposeForDriver(strWebbrowser)
 

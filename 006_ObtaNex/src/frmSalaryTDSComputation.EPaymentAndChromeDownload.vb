@@ -221,7 +221,7 @@ ErrHand:
         mdrive.PerformsendKeysByName("TAN_TO_DT_YY", Microsoft.VisualBasic.Right(strstToDtUpload, 4))
         mdrive.PerformDropdownselectByValueByName("TAN_TO_DT_MM", Mid(strstToDtUpload, 4, 2))
 
-        mdrive.PerformButtonClickByName("TAN_TO_DT_YY")
+        mdrive.PerformButtonClickByName("DOWLOADFILE")
         mdrive.DisposeForDriver(strWebbrowser)
 ExitHere:
         Exit Sub
