@@ -226,7 +226,7 @@ Partial Public Class frm138_SalaryTDSComputation
         driver.PerformsendKeysByName("TAN_TO_DT_YY", Microsoft.VisualBasic.Right(dtTo, 4))
         driver.PerformDropdownselectByValueByName("TAN_TO_DT_MM", Microsoft.VisualBasic.Mid(dtTo, 4, 2))
 
-        driver.PerformButtonClickByName("TAN_TO_DT_YY")
+        driver.PerformButtonClickByName("DOWLOADFILE")
 
         driver.DisposeForDriver(strWebbrowser)
 L0:

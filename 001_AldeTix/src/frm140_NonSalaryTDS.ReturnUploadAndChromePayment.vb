@@ -300,7 +300,7 @@ Partial Public Class frm140_NonSalaryTDS
         drv.PerformsendKeysByName("TAN_TO_DT_YY", Strings.Right(strEndDate, 4))
         drv.PerformDropdownselectByValueByName("TAN_TO_DT_MM", Mid(strEndDate, 4, 2))
 
-        drv.PerformButtonClickByName("TAN_TO_DT_YY")
+        drv.PerformButtonClickByName("DOWLOADFILE")
 
         drv.DisposeForDriver(strWebbrowser)
 exit_Handler:

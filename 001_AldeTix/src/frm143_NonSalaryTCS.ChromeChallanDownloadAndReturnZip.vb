@@ -219,7 +219,7 @@ L1:
         objDriverForAutomation.PerformsendKeysByName("TAN_TO_DT_DD", Microsoft.VisualBasic.Left(strToDt, 2))
         objDriverForAutomation.PerformsendKeysByName("TAN_TO_DT_YY", Microsoft.VisualBasic.Right(strToDt, 4))
         objDriverForAutomation.PerformDropdownselectByValueByName("TAN_TO_DT_MM", Mid(strToDt, 4, 2))
-        objDriverForAutomation.PerformButtonClickByName("TAN_TO_DT_YY")
+        objDriverForAutomation.PerformButtonClickByName("DOWLOADFILE")
         objDriverForAutomation.DisposeForDriver(strWebbrowser)
 
 

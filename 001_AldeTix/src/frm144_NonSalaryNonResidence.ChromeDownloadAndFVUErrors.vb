@@ -101,7 +101,7 @@ Partial Public Class frm144_NonSalaryNonResidence
         DFA.PerformsendKeysByName("TAN_TO_DT_YY", Strings.Right(strmax, 4))
         DFA.PerformDropdownselectByValueByName("TAN_TO_DT_MM", Mid(strmax, 4, 2))
 
-        DFA.PerformButtonClickByName("TAN_TO_DT_YY")
+        DFA.PerformButtonClickByName("DOWLOADFILE")
 
         DFA.DisposeForDriver(strWebbrowser)
 
