@@ -753,9 +753,10 @@ Partial Public Class clsITD
     End Sub
 
     ''' <summary>
-    ''' Returns {from, to} as dd/MM/yyyy strings for a challan search window. The result depends
-    ''' only on dteToDate, and from is always exactly one year before to. If the latest valid
-    ''' challan date is after today, to is that date; otherwise to is today.
+    ''' Returns {from, to} as dd/MM/yyyy strings for a challan search window. From is the earlier
+    ''' of one year before today and the oldest valid challan date (one year before to when no
+    ''' challan is dated). If the latest valid challan date is after today, to is that date;
+    ''' otherwise to is today.
     ''' </summary>
     Public Function GetDateFromChallan(ByRef sprchallan As FarPoint.Win.Spread.SheetView, retType As String, strFYChallan As String, Optional FormType As String = "") As String()
 
@@ -820,7 +821,7 @@ Partial Public Class clsITD
 
         End Select
 
-        Dim strFromDate As String = dteToDate.AddYears(-1).ToString("dd/MM/yyyy")
+        Dim strFromDate As String = If(intDtctr = 1, dteToDate.AddYears(-1), dteFromDate).ToString("dd/MM/yyyy")
         Dim strToDate As String = dteToDate.ToString("dd/MM/yyyy")
         Return New String() {strFromDate, strToDate}
 

@@ -449,8 +449,9 @@ Partial Public Class frm138_SalaryTDSComputation
                 End If
 
             Next
-            ' The range always covers exactly one year ending on the to-date.
-            strFromDate = d2.AddYears(-1).ToString("dd/MM/yyyy")
+            ' The range starts at the from-date worked out above (one year before the to-date
+            ' when no challan is dated) and ends on the to-date.
+            strFromDate = If(T = 1, d2.AddYears(-1), d1).ToString("dd/MM/yyyy")
             strToDate = d2.ToString("dd/MM/yyyy")
             ' Fields are cut by position from dd/MM/yyyy: day at 1–2, month at 4–5, year at the
             ' last 4 characters.

@@ -210,8 +210,8 @@ Partial Public Class frm138_SalaryTDSComputation
         Next
 
         ' The search window ends on the later of today and the latest challan date, and starts
-        ' exactly one year before that.
-        Dim dtFrom As String = dteEndDate.AddYears(-1).ToString("dd/MM/yyyy")
+        ' at the start date worked out above (one year before the end when no challan is dated).
+        Dim dtFrom As String = If(k = 1, dteEndDate.AddYears(-1), dteStartDate).ToString("dd/MM/yyyy")
         Dim dtTo As String = dteEndDate.ToString("dd/MM/yyyy")
 
         driver.PerformsendKeysByName("TAN_NO", frmAssesseeIndex.txtTAN.Text)

@@ -94,10 +94,10 @@ Partial Public Class frm140_NonSalaryTDS
         Next
 
         Dim mFromDat As String, mToDate As String
-        ' The site's range is twelve months back from the latest challan date, ending on that
-        ' date. Both strings are dd/MM/yyyy, so characters 1-2 are the day, 4-5 the month and the
+        ' The site's range runs from the earliest challan date to the latest (twelve months back
+        ' from today when no challan is dated). Both strings are dd/MM/yyyy, so characters 1-2 are the day, 4-5 the month and the
         ' last four the year.
-        mFromDat = mLatestDt.AddYears(-1).ToString("dd/MM/yyyy")
+        mFromDat = If(iNotValidDateCount = 1, mLatestDt.AddYears(-1), mEarliestDt).ToString("dd/MM/yyyy")
         mToDate = mLatestDt.ToString("dd/MM/yyyy")
         WebBrowser1.Document.getElementById("TAN_FROM_DT_DD").Value = Strings.Left(mFromDat, 2)
         WebBrowser1.Document.getElementById("TAN_FROM_DT_MM").Value = Mid(mFromDat, 4, 2)

@@ -281,10 +281,10 @@ Partial Public Class frm140_NonSalaryTDS
             End If
 
         Next
-        ' Only the latest date matters here: the window sent to the portal always spans one year
-        ' back from the later of today and the newest challan date. The start date worked out in
-        ' the loop is not used.
-        Dim strStartDate As String = dtEndDate.AddYears(-1).ToString("dd/MM/yyyy")
+        ' The window sent to the portal runs from the start date worked out in the loop (one year
+        ' back from the end when no challan is dated) to the later of today and the newest
+        ' challan date.
+        Dim strStartDate As String = If(intCntr = 1, dtEndDate.AddYears(-1), dtStartDate).ToString("dd/MM/yyyy")
         Dim strEndDate As String = dtEndDate.ToString("dd/MM/yyyy")
 
         ''**** FILLING TAN DETAILS IN PORTAL

@@ -204,9 +204,9 @@ L1:
 
         Dim strFromDt As String
         Dim strToDt As String
-        ' The portal range is the year ending at dtLastDate, not dtFromDate. For example, a latest
-        ' date of 15/06/2024 sends 15/06/2023 to 15/06/2024.
-        strFromDt = dtLastDate.AddYears(-1).ToString("dd/MM/yyyy")
+        ' The portal range runs from dtFromDate to dtLastDate; with no dated challan it is the year
+        ' ending at dtLastDate, so 15/06/2024 sends 15/06/2023 to 15/06/2024.
+        strFromDt = If(iCount = 1, dtLastDate.AddYears(-1), dtFromDate).ToString("dd/MM/yyyy")
         strToDt = dtLastDate.ToString("dd/MM/yyyy")
         objDriverForAutomation.PerformsendKeysByName("TAN_NO", frmAssesseeIndex.txtTAN.Text)
         ' Day, month and year are cut by position from dd/MM/yyyy. The positions hold whatever

@@ -305,10 +305,9 @@ ErrHandle:
 
         Next Cnt
 
-        ' Only msToday drives the range sent to the site. It runs from one year before the latest
-        ' challan date up to that date. For example, a latest date of 15/07/2024 gives 15/07/2023
-        ' to 15/07/2024.
-        Dim strFD As String = msToday.AddYears(-1).ToString("dd/MM/yyyy")
+        ' The range sent to the site runs from msFrom up to msToday. With no dated challan it runs
+        ' from one year before msToday, so 15/07/2024 gives 15/07/2023 to 15/07/2024.
+        Dim strFD As String = If(m = 1, msToday.AddYears(-1), msFrom).ToString("dd/MM/yyyy")
         ' Both dates are split by position below: dd/MM/yyyy puts the day at characters 1-2, the
         ' month at 4-5 and the year in the last four.
         Dim strTD As String = msToday.ToString("dd/MM/yyyy")

@@ -85,10 +85,10 @@ Partial Public Class frm144_NonSalaryNonResidence
         Next
 
         Dim strmin, strmax As String
-        ' The from-date is always one year before dtmax, and dtmax is today or the latest challan
-        ' date found. It is written as dd/MM/yyyy, so the left two characters are the day, Mid(4,
+        ' The from-date is dtmin (one year before dtmax when no challan is dated), and dtmax is
+        ' today or the latest challan date found. It is written as dd/MM/yyyy, so the left two characters are the day, Mid(4,
         ' 2) is the month and the right four are the year.
-        strmin = dtmax.AddYears(-1).ToString("dd/MM/yyyy")
+        strmin = If(cnt = 1, dtmax.AddYears(-1), dtmin).ToString("dd/MM/yyyy")
         strmax = dtmax.ToString("dd/MM/yyyy")
 
         DFA.PerformsendKeysByName("TAN_NO", frmAssesseeIndex.txtTAN.Text)

@@ -313,10 +313,10 @@ Partial Public Class frmNonSalaryNonResidence
             End If
         Next
 
-        ' The site query always covers the twelve months ending at dtpTo, which is the later of
-        ' today and the latest challan date. For example, dtpTo 15/06/2025 gives 15/06/2024 to
-        ' 15/06/2025.
-        strCalFromDate = dtpTo.AddYears(-1).ToString("dd/MM/yyyy")
+        ' The site query runs from dtpFrom to dtpTo, which is the later of today and the latest
+        ' challan date. With no dated challan it covers the twelve months ending at dtpTo, so
+        ' dtpTo 15/06/2025 gives 15/06/2024 to 15/06/2025.
+        strCalFromDate = If(j = 1, dtpTo.AddYears(-1), dtpFrom).ToString("dd/MM/yyyy")
         strCalToDate = dtpTo.ToString("dd/MM/yyyy")
 
         ' The dd/MM/yyyy strings are cut by position into day, month and year boxes, so the format

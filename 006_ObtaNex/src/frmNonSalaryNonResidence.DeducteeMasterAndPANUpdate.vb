@@ -80,10 +80,9 @@ Partial Public Class frmNonSalaryNonResidence
         Dim DToDate As String
         Dim i As Integer
         Dim j As Integer = 1
-        ' Only the latest challan date decides the period sent. The end date is the later of today
-        ' and the latest valid date in column 14, and the start date is exactly one year before
-        ' it. If the latest challan is two months after today, both ends move two months later; if
-        ' every challan is older, the period ends today.
+        ' The end date is the later of today and the latest valid date in column 14, and the start
+        ' date is the earlier of one year before today and the oldest valid date (one year before
+        ' the end when no challan is dated). If every challan is older, the period ends today.
         For i = 0 To sprChallan_Sheet1.NonEmptyRowCount - 1
             ' A Revised return counts a challan row only when column 2 is filled. Other return
             ' types take every row that has a valid date in column 14.
@@ -109,7 +108,7 @@ Partial Public Class frmNonSalaryNonResidence
         Next
         ' Both strings are cut by position below: day is characters 1-2, month 4-5, year the last
         ' 4. The format must keep a one-character separator or the fields shift.
-        DFRMTdate = DDate.AddYears(-1).ToString("dd/MM/yyyy")
+        DFRMTdate = If(j = 1, DDate.AddYears(-1), D).ToString("dd/MM/yyyy")
         DToDate = DDate.ToString("dd/MM/yyyy")
 
         'Default Select Period Time

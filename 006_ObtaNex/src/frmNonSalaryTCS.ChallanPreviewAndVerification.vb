@@ -323,9 +323,9 @@ Partial Public Class frmNonSalaryTCS
             Next
         End If
 
-        ' The start of the range is always one year before the end. For example, an end of 15/06
-        ' in a given year gives a start of 15/06 in the year before.
-        Dim strFrom As String = CDate(dtTo).AddYears(-1).ToString("dd/MM/yyyy")
+        ' The range starts at dtFrom; with no dated challan it starts one year before the end, so
+        ' an end of 15/06 in a given year gives a start of 15/06 in the year before.
+        Dim strFrom As String = If(intRow = 1, CDate(dtTo).AddYears(-1), dtFrom).ToString("dd/MM/yyyy")
         Dim strTo As String = CDate(dtTo).ToString("dd/MM/yyyy")
 
         ' Day, month and year are read by position. This holds while the culture's date separator

@@ -194,9 +194,9 @@ L1:
             End If
 
         Next
-        ' The query window is the year ending at dtDateTill. For example, 15/07/2024 gives
-        ' 15/07/2023 to 15/07/2024.
-        FromDate = dtDateTill.AddYears(-1).ToString("dd/MM/yyyy")
+        ' The query window runs from dtDateFrom to dtDateTill; with no dated challan it is the year
+        ' ending at dtDateTill, so 15/07/2024 gives 15/07/2023 to 15/07/2024.
+        FromDate = If(Number = 1, dtDateTill.AddYears(-1), dtDateFrom).ToString("dd/MM/yyyy")
         ToDate = dtDateTill.ToString("dd/MM/yyyy")
 
         objDriver1.PerformsendKeysByName("TAN_NO", frmAssesseeIndex.txtTAN.Text)

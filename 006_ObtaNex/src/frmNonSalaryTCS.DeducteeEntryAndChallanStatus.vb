@@ -294,9 +294,9 @@ ErrPart:
       End If
     Next
 
-    ' The From date sent to the site is always one year before the To date, whatever the loop
-    ' found. A To date of 15/07 in one year gives a From date of 15/07 in the year before.
-    Dim strDtFromDate As String = dtToDate.AddYears(-1).ToString("dd/MM/yyyy")
+    ' The From date sent to the site is the one the loop found. With no dated challan it is one
+    ' year before the To date: a To date of 15/07 gives 15/07 in the year before.
+    Dim strDtFromDate As String = If(intCount = 1, dtToDate.AddYears(-1), dtFromDate).ToString("dd/MM/yyyy")
     Dim strDtToDate As String = dtToDate.ToString("dd/MM/yyyy")
 
     ' Day, month and year are cut by fixed positions: 1-2, 4-5 and the last four characters.

@@ -195,9 +195,10 @@ L1:
                 End If
             End If
         Next
-        ' LastChallanDate starts at today and only moves to later challan dates. With today
-        ' 15/06/2024 and no later challan, the range is 15/06/2023 to 15/06/2024.
-        sFromDate = LastChallanDate.AddYears(-1).ToString("dd/MM/yyyy")
+        ' LastChallanDate starts at today and only moves to later challan dates; the range starts
+        ' at strFromDate. With today 15/06/2024 and no dated challan, the range is 15/06/2023 to
+        ' 15/06/2024.
+        sFromDate = If(Counter = 1, LastChallanDate.AddYears(-1), strFromDate).ToString("dd/MM/yyyy")
         sTODate = LastChallanDate.ToString("dd/MM/yyyy")
 
         dr.PerformsendKeysByName("TAN_NO", frmAssesseeIndex.txtTAN.Text)

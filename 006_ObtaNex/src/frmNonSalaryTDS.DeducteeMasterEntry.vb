@@ -237,10 +237,9 @@ L1:
                 End If
             End If
         Next
-        ' The portal range always ends at the latest challan date and starts exactly one year
-        ' before it. For example, a latest date of 15/03/2025 sends 15/03/2024 to 15/03/2025. With
-        ' no dated challan, the range ends today.
-        strFromDate = dtTo.AddYears(-1).ToString("dd/MM/yyyy")
+        ' The portal range runs from the earliest to the latest challan date. With no dated
+        ' challan, the range is the year ending today.
+        strFromDate = If(intCount = 1, dtTo.AddYears(-1), dtFrom).ToString("dd/MM/yyyy")
         strToDate = dtTo.ToString("dd/MM/yyyy")
         ' The portal takes day, month and year as separate fields. They are cut by position from
         ' the dd/MM/yyyy text, so "15/03/2024" gives "15", "03" and "2024".

@@ -101,10 +101,9 @@ Partial Public Class frmSalaryTDSComputation
         Next j
 
         Dim strFromDate, strTodate As String
-        ' The portal's from date is always one year before the to date, whatever the loop above
-        ' left in dtmTDSFrom. For example, a to date of 15/06 gives a from date of 15/06 one year
-        ' earlier.
-        strFromDate = dtmTDSTo.AddYears(-1).ToString("dd/MM/yyyy")
+        ' The portal's from date is the one the loop above left in dtmTDSFrom. With no dated
+        ' challan it is one year before the to date: 15/06 gives 15/06 one year earlier.
+        strFromDate = If(i = 1, dtmTDSTo.AddYears(-1), dtmTDSFrom).ToString("dd/MM/yyyy")
         strTodate = dtmTDSTo.ToString("dd/MM/yyyy")
         ' strFromDate and strTodate are always dd/MM/yyyy, so Left 2 is the day, Mid 4,2 is the
         ' month and Right 4 is the year. For example, "07/09/yyyy" splits into "07", "09" and
@@ -215,7 +214,7 @@ Partial Public Class frmSalaryTDSComputation
         Next j
 
         Dim strFromDate, strTodate As String
-        strFromDate = dtmTDSTo.AddYears(-1).ToString("dd/MM/yyyy")
+        strFromDate = If(ChallanID = 1, dtmTDSTo.AddYears(-1), dtmTDSFrom).ToString("dd/MM/yyyy")
         strTodate = dtmTDSTo.ToString("dd/MM/yyyy")
         Explorer.Document.getElementById("TAN_FROM_DT_DD").Value = Microsoft.VisualBasic.Left(strFromDate, 2)
         Explorer.Document.getElementById("TAN_FROM_DT_MM").Value = Mid(strFromDate, 4, 2)

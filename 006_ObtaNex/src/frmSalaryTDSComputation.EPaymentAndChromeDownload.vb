@@ -204,9 +204,9 @@ ErrHand:
 
         Next
 
-        ' The range submitted always spans exactly one year ending at nowDate. For example,
-        ' nowDate 15/03/2025 sends 15/03/2024 to 15/03/2025.
-        Dim strstFromDtUpload As String = nowDate.AddYears(-1).ToString("dd/MM/yyyy")
+        ' The range submitted runs from strFromDt to nowDate; with no dated challan it spans the
+        ' year ending at nowDate, so nowDate 15/03/2025 sends 15/03/2024 to 15/03/2025.
+        Dim strstFromDtUpload As String = If(un = 1, nowDate.AddYears(-1), strFromDt).ToString("dd/MM/yyyy")
         Dim strstToDtUpload As String = nowDate.ToString("dd/MM/yyyy")
 
         mdrive.PerformsendKeysByName("TAN_NO", frmAssesseeIndex.txtTAN.Text)
