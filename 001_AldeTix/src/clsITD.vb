@@ -371,6 +371,12 @@ Partial Public Class clsITD
                 Catch ex As Exception
                 End Try
 
+                ' Check if next page button is disabled (or missing) before clicking it: then the
+                ' page just read was the last one
+                If Not driverChallan.IsElementExist("//*[@id='mat-tab-group-0-content-2']/div/div[2]/app-generic-table/div/div/div/div[2]/div/div[4]/button[not(contains(@class,'mat-mdc-button-disabled'))]") Then
+                    Exit Do ' This was the last page
+                End If
+
                 ' Go to next page
                 Dim nextPageClicked As String = Nothing
                 Try
@@ -382,14 +388,6 @@ Partial Public Class clsITD
                     ' Next button not found
                     Exit Do
                 End Try
-
-                ' Check if next page button is disabled
-                Dim disabledButton As IWebElement = driverChallan.WaitForElementByClass("mat-mdc-button-disabled")
-                ' Any element on the page carrying mat-mdc-button-disabled ends the loop, not only
-                ' the Next button.
-                If disabledButton IsNot Nothing Then
-                    Exit Do ' This was the last page
-                End If
             Loop
 
             ReadOLTASChalln(strChalln)
