@@ -45,7 +45,7 @@ Partial Public Class frm143_NonSalaryTCS
                  "  And ReturnType='" & Replace(cboReturnType.Text, "'", "''") & "'" & _
                  " And Quarter ='" & Replace(cboQuarter.Text, "'", "''") & "'"
         Dim tblOld As DataTable = GetTable(Replace(strSQL, "Delete From", "Select * From"))
-        RunSql(strSQL)
+        Dim blnDeleted As Boolean = RunSql(strSQL)
 
         strSQL = "Select * From TDSComputationDeductorInfoTY" & _
                  " Where AssesseeNo =" & Val(lblAssesseeNo.Text) & _
@@ -113,6 +113,8 @@ Exit_Handler:
 
 Err_Handler:
         MsgBox("Error at frm143_NonSalaryTCS : SaveDeductorInfo " & vbCrLf & Err.Description, MsgBoxStyle.Information)
+        ' An error after the delete writes back the rows read before it.
+        If blnDeleted Then Connect.RestoreRows(strSQL, tblOld)
         Resume Exit_Handler
     End Sub
     Private Sub SaveTransaction()
