@@ -9,8 +9,9 @@ Partial Public Class frmForm131_16A
     Inherits System.Windows.Forms.Form
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
-        ' This method opens no transaction. An error after the header save or after a delete
-        ' leaves the steps already run in place, and then only shows a message.
+        ' This method opens no transaction. An error after the header save leaves the steps already
+        ' run in place, and then only shows a message; the child rows a delete removed are put back
+        ' when their new rows are not saved.
         On Error GoTo L1
 
         Dim strSQL As String
@@ -25,6 +26,8 @@ Partial Public Class frmForm131_16A
         Dim rwTDS31QPayments_AnnexureII As DataRow
         Dim rsPaymentSummary As New DataTable
         Dim rwPaymentSummary As DataRow
+        ' The rows the last child delete removed, kept until the new rows are saved.
+        Dim dtOld As DataTable
 
         ' An empty certificate label means a new certificate. Otherwise the label holds the ID of
         ' the row being edited.
@@ -144,6 +147,7 @@ Partial Public Class frmForm131_16A
                        " And AY ='" & strAY &
                        "' And Quarter = 'Quarter-" & strQuarterNo & "'" &
                        " And CertificateID =" & lngCertID
+        dtOld = Connect.GetTable(Replace(strSQL, "Delete From", "Select * From"))
         Connect.RunSql(strSQL)
         strSQL = "Select * From TDS_Form16A_AnnexureI " &
                    "Where AssesseeNo =" & lblAssesseeNo.Text &
@@ -168,7 +172,8 @@ Partial Public Class frmForm131_16A
                 rsTDS31QPayments_AnnexureI.Rows.Add(rwTDS31QPayments_AnnexureI)
             End If
         Next
-        Connect.UpdateDataSet(strSQL, rsTDS31QPayments_AnnexureI)
+        If Connect.UpdateDataSet(strSQL, rsTDS31QPayments_AnnexureI) = False Then Connect.RestoreRows(strSQL, dtOld)
+        dtOld = Nothing
 
         'Save in TDS_Form16A_AnnexureII
         rsTDS31QPayments_AnnexureII = New DataTable
@@ -177,6 +182,7 @@ Partial Public Class frmForm131_16A
                        " And AY ='" & strAY &
                        "' And Quarter = 'Quarter-" & strQuarterNo & "'" &
                        " And CertificateID =" & lngCertID
+        dtOld = Connect.GetTable(Replace(strSQL, "Delete From", "Select * From"))
         Connect.RunSql(strSQL)
         strSQL = "Select * From TDS_Form16A_AnnexureII " &
                    "Where AssesseeNo =" & lblAssesseeNo.Text &
@@ -199,7 +205,8 @@ Partial Public Class frmForm131_16A
                 rsTDS31QPayments_AnnexureII.Rows.Add(rwTDS31QPayments_AnnexureII)
             End If
         Next
-        Connect.UpdateDataSet(strSQL, rsTDS31QPayments_AnnexureII)
+        If Connect.UpdateDataSet(strSQL, rsTDS31QPayments_AnnexureII) = False Then Connect.RestoreRows(strSQL, dtOld)
+        dtOld = Nothing
 
         'Save in TDS_Form16A_PaymentSummary
         rsPaymentSummary = New DataTable
@@ -208,6 +215,7 @@ Partial Public Class frmForm131_16A
                        " And AY ='" & strAY &
                        "' And Quarter = 'Quarter-" & strQuarterNo & "'" &
                        " And CertificateID =" & lngCertID
+        dtOld = Connect.GetTable(Replace(strSQL, "Delete From", "Select * From"))
         Connect.RunSql(strSQL)
         strSQL = "Select * From TDS_Form16A_PaymentSummary " &
                    "Where AssesseeNo =" & lblAssesseeNo.Text &
@@ -230,7 +238,8 @@ Partial Public Class frmForm131_16A
                 rsPaymentSummary.Rows.Add(rwPaymentSummary)
             End If
         Next
-        Connect.UpdateDataSet(strSQL, rsPaymentSummary)
+        If Connect.UpdateDataSet(strSQL, rsPaymentSummary) = False Then Connect.RestoreRows(strSQL, dtOld)
+        dtOld = Nothing
         ' The saved list only needs reloading when a certificate was added.
         If blnNew Then LoadSavedList()
 
@@ -238,6 +247,8 @@ L0:
         Exit Sub
 L1:
         MsgBox("Error at frmForm131_16A : btnSave_Click " & vbCrLf & Err.Description, vbInformation)
+        ' After a delete strSQL holds the select of the same rows.
+        If Not dtOld Is Nothing Then Connect.RestoreRows(strSQL, dtOld)
         Resume L0
     End Sub
 
