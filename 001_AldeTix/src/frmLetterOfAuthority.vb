@@ -142,8 +142,10 @@ L1:
 		
 		' Saving replaces rather than updates. Any row for this assessee and AY is deleted first,
 		' so there is at most one row per pair. Val gives 0 for a non-numeric assessee number.
+		' The deleted row is read first, and put back when the new row is not saved.
 		strSQL = "delete From TDS_LetterOfAuthority Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And AY='" & Replace(lblAY.Text, "'", "''") & "'"
-		Connect.RunSql(strSQL)
+		Dim dtOld As DataTable = Connect.GetTable(Replace(strSQL, "delete From", "Select * From"))
+		Dim blnDeleted As Boolean = Connect.RunSql(strSQL)
 
         ' This runs after the delete, so it returns no rows. It gives the table its columns for
         ' NewRow, and the same query text goes to UpdateDataSet with the one new row.
@@ -180,11 +182,13 @@ L1:
 
         objDataTable.Rows.Add(objDataRow)
         blnSaved = Connect.UpdateDataSet(strSQL, objDataTable)
+        If Not blnSaved Then Connect.RestoreRows(strSQL, dtOld)
 
 L0:
         Exit Sub
 L1:
         MsgBox("Error at frmLetterOfAuthority : SaveLetterOfAuthority " & vbCrLf & Err.Description, MsgBoxStyle.Information)
+        If blnDeleted Then Connect.RestoreRows(strSQL, dtOld)
         Resume L0
 		
 	End Sub
