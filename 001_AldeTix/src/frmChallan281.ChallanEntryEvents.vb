@@ -515,7 +515,10 @@ L1:
     End Sub
 
     Private Sub txtSurcharge_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtSurcharge.TextChanged
-        txtEduCess.Text = Math.Round((Val(txtIncomeTax.Text) + Val(txtSurcharge.Text)) * 0.04)
+        ' The same cess rule as txtIncomeTax_TextChanged: other natures keep the cess typed.
+        If cboNatureOfPayment.Text.StartsWith("92A") Or cboNatureOfPayment.Text.StartsWith("92B") Or cboNatureOfPayment.Text.StartsWith("92C") Then
+            txtEduCess.Text = Math.Round((Val(txtIncomeTax.Text) + Val(txtSurcharge.Text)) * If(cboAY.Text >= "2019-2020", 0.04, 0.03))
+        End If
         txtTotal.Text = Val(txtIncomeTax.Text) + Val(txtFees.Text) + Val(txtSurcharge.Text) + Val(txtEduCess.Text) + Val(txtInterest.Text) + Val(txtPenalty.Text) + Val(txtOther.Text)
     End Sub
 

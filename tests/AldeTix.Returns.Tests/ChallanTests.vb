@@ -125,6 +125,32 @@ Public Class ChallanTests
         Deductor.CloseChildren()
     End Sub
 
+    ' A cess typed by hand for a nature other than 92A/92B/92C stays when the surcharge is entered.
+    <Fact>
+    Public Sub Challan281_SurchargeKeepsTheCessTypedForItsNature()
+        Dim no = Deductor.Selected()
+        Sql("Delete From TDS_Challan Where AssesseeNo=" & no)
+        Ui.Run(Sub() Field(Of ToolStripMenuItem)(DefaultForm("MDIParent1"), "Challan281ToolStripMenuItem1").PerformClick())
+        Ui.Messages.Clear()
+        Ui.Run(Sub()
+                   Dim f = DefaultForm("frmChallan281")
+                   Ctl(Of Button)(f, "btnNew").PerformClick()
+                   Dim quarter = Ctl(Of ComboBox)(f, "cboQuarter")
+                   quarter.SelectedIndex = quarter.Items.IndexOf("Q1")
+                   Ctl(Of RadioButton)(f, "radCompany").Checked = True
+                   Dim nature = Ctl(Of ComboBox)(f, "cboNatureOfPayment")
+                   nature.SelectedIndex = nature.Items.Cast(Of String)().ToList().FindIndex(Function(i) i.StartsWith("1023"))
+                   Ctl(Of TextBox)(f, "txtIncomeTax").Text = "5000"
+                   Ctl(Of TextBox)(f, "txtEduCess").Text = "100"
+                   Ctl(Of TextBox)(f, "txtSurcharge").Text = "200"
+                   Ctl(Of Button)(f, "btnSave").PerformClick()
+               End Sub)
+        Assert.Empty(Ui.Messages)
+        Assert.Equal(100.0, CDbl(Sql("Select EducationCess From TDS_Challan Where AssesseeNo=" & no)))
+        Assert.Equal(5300.0, CDbl(Sql("Select Total From TDS_Challan Where AssesseeNo=" & no)))
+        Deductor.CloseChildren()
+    End Sub
+
     <Fact>
     Public Sub Challan281_WithoutQuarterIsRefused()
         Dim no = Deductor.Selected()
