@@ -302,7 +302,10 @@ ErrHandler:
     Private Sub sprDeducteeMaster_ClipboardPasting(ByVal sender As Object, ByVal e As ClipboardPastingEventArgs) Handles sprDeducteeMaster.ClipboardPasting
         blnFormchange = True
         'Mark Tag as "1" every changed row. changed row may be into Bulk Changes or Inserted.
-        sprDeducteeMaster_Sheet1.Cells(sprDeducteeMaster_Sheet1.ActiveRowIndex, 0).Tag = "1"
+        'The paste fills one row per clipboard line, from the active row down.
+        For r As Integer = sprDeducteeMaster_Sheet1.ActiveRowIndex To Math.Min(sprDeducteeMaster_Sheet1.ActiveRowIndex + Split(Clipboard.GetText().TrimEnd(ControlChars.Cr, ControlChars.Lf), vbLf).Length, sprDeducteeMaster_Sheet1.RowCount) - 1
+            sprDeducteeMaster_Sheet1.Cells(r, 0).Tag = "1"
+        Next
     End Sub
 
     Private Sub DeleteRowToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DeleteRowToolStripMenuItem.Click

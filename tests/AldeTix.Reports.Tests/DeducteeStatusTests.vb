@@ -72,4 +72,28 @@ Public Class DeducteeStatusTests
             Sql("Delete From TDS_DeducteeDetails206AB Where AssesseeNo=" & no)
         End Try
     End Sub
+
+    ' Two rows pasted from the clipboard into the list, then saved, are both kept.
+    <Fact>
+    Public Sub RowsPastedFromTheClipboard_AreAllSaved()
+        Dim no = Deductor.Selected()
+        Sql("Delete From TDS_DeducteeDetails206AB Where AssesseeNo=" & no)
+        Deductor.CloseChildren()
+        Ui.Messages.Clear()
+        Try
+            Ui.Run(Sub()
+                       Dim f = Opened()
+                       Ctl(Of ComboBox)(f, "cboFormNo").SelectedItem = "26Q"
+                       Field(Of SheetView)(f, "sprDeducteeMaster_Sheet1").SetActiveCell(0, 2)
+                       Clipboard.SetText("SITA RAM" & vbTab & "AAAPR1234R" & vbCrLf & "GITA DEVI" & vbTab & "AAAPG1234G")
+                       GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Ctl(Of FpSpread)(f, "sprDeducteeMaster"), {New KeyEventArgs(Keys.Control Or Keys.V)})
+                       Ctl(Of Button)(f, "btnSave").PerformClick()
+                   End Sub)
+            Assert.Equal({"Data Saved Successfully.."}, Ui.Messages)
+            Assert.Equal(2L, CLng(Sql("Select Count(*) From TDS_DeducteeDetails206AB Where AssesseeNo=" & no & " And FormNo='26Q'")))
+        Finally
+            Deductor.CloseChildren()
+            Sql("Delete From TDS_DeducteeDetails206AB Where AssesseeNo=" & no)
+        End Try
+    End Sub
 End Class
