@@ -100,12 +100,14 @@ PreviewError:
         chkCompany1.Checked = False
         chkCompany2.Checked = False
         chkCompany3.Checked = False
+        chkCompany4.Checked = False
         txtCoName.Text = ""
         txtCoPersonResponsible.Text = ""
 
         chkCoBranchDivision1.Checked = False
         chkCoBranchDivision2.Checked = False
         chkCoBranchDivision3.Checked = False
+        chkCoBranchDivision4.Checked = False
         txtBranchCoName.Text = ""
         txtBranchCoDivision.Text = ""
         txtBranchLocation.Text = ""
@@ -147,10 +149,13 @@ PreviewError:
         txtSTDNo.Text = ""
         txtTelNo.Text = ""
 
+        chk4.Checked = False
         chkNationality1.Checked = False
         chkNationality2.Checked = False
+        chk5.Checked = False
         txtPAN.Text = ""
 
+        chk6.Checked = False
         txtTAN1.Text = ""
         txtTAN3.Text = ""
         txtTAN2.Text = ""

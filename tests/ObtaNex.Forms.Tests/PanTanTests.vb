@@ -287,6 +287,25 @@ Public Class PanTanTests
         Assert.False(Ui.Run(Function() Field(Of CheckBox)(f, "chk3").Checked), "3. Address still ticked after New")
         CloseForm("frmTANDataCorrectionForm")
     End Sub
+
+    ' A correction for a company branch (its M/s. title ticked) that also changes the nationality,
+    ' PAN and other TANs, then New: the next correction starts with none of those boxes ticked.
+    <Fact>
+    Public Sub TANCorrection_New_ClearsTheBranchTitleAndLaterSections()
+        TheAssessee()
+        Dim f = OpenByMenu("TANCorrectionToolStripMenuItem_Click", "frmTANDataCorrectionForm")
+        Dim boxes = {"chkCoBranchDivision4", "chkCompany4", "chk4", "chk5", "chk6"}
+        Ui.Run(Sub()
+                   Press(f, "btnNew")
+                   SetText(f, "txtTAN", "PNEZ12345Q")
+                   For Each b In boxes
+                       Field(Of CheckBox)(f, b).Checked = True
+                   Next
+                   Press(f, "btnNew")
+               End Sub)
+        Assert.Empty(Ui.Run(Function() boxes.Where(Function(b) Field(Of CheckBox)(f, b).Checked).ToArray()))
+        CloseForm("frmTANDataCorrectionForm")
+    End Sub
 End Class
 
 ' The PAN applications keep a name for the card: without one nothing is saved.
