@@ -330,7 +330,7 @@ L1:
 & "[TaxDeductedChange] [float] NULL," _
 & "[LastTDSRemitted] [float] NULL," _
 & "[TDSRemitted] [float] NULL," _
-& "[PANFlag] [nvarchar](10) NULL," _
+& "[TANFlag] [nvarchar](10) NULL," _
 & "[TDSRemittedChange] [float] NULL" _
 & ") ON [PRIMARY]"
                 RunSql(strSql)
@@ -365,7 +365,7 @@ L1:
 & "TaxDeductedChange Double NULL," _
 & "LastTDSRemitted Double NULL," _
 & "TDSRemitted Double NULL," _
-& "PANFlag nvarchar(10) NULL," _
+& "TANFlag nvarchar(10) NULL," _
 & "TDSRemittedChange Double NULL" _
 & ")"
             RunSql(strSql)

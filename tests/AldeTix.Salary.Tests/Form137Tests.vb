@@ -145,4 +145,26 @@ Public Class Form137Tests
         Assert.Equal({"DRAWING OFFICER ONE", "REG0001", "PUNE"}, shown)
         Deductor.CloseChildren()
     End Sub
+
+    ' On a database without the revisions table, a revised row whose TAN fails the check keeps
+    ' its "N" (TAN Verified) when saved, in the table the form creates.
+    <Fact>
+    Public Sub RevisedRow_OnAFreshTable_KeepsItsTANVerifiedFlag()
+        Dim no = Deductor.Selected()
+        Sql("Drop Table If Exists TDS_Form137_24GRevised")
+        Ui.Run(Sub()
+                   Click(Ctl(Of Label)(DefaultForm("frmAssesseeIndex"), "lbl24GApr"))
+                   Dim f = Child("frmForm137_24G")
+                   Ctl(Of ComboBox)(f, "cboReturnType").SelectedIndex = 1
+                   Dim sheet = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprDDODetailsRevised_Sheet1")
+                   sheet.Cells(0, 1).Text = "Add"
+                   sheet.Cells(0, 3).Value = "PNED1234"
+                   sheet.Cells(0, 4).Value = "DRAWING OFFICER ONE"
+                   Ctl(Of TabControl)(f, "tab24G").SelectedIndex = 2
+                   Ctl(Of Button)(f, "btnVerifyPAN").PerformClick()
+                   Ctl(Of Button)(f, "btnSave").PerformClick()
+               End Sub)
+        Assert.Equal("N", CStr(Sql("Select TANFlag From TDS_Form137_24GRevised Where AssesseeNo=" & no & " And MonthName='Apr'")))
+        Deductor.CloseChildren()
+    End Sub
 End Class
