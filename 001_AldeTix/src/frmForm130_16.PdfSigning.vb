@@ -116,6 +116,7 @@ Partial Public Class frmForm130_16
                 ' Reopening the file just written makes the next page's signature an append-mode
                 ' update on top of the earlier ones, so only the file for the last page carries
                 ' every signature.
+                reader.Close()
                 reader = New PdfReader(SignedCertificate.Substring(0, SignedCertificate.Length - 4) & i.ToString & ".pdf")
             Else
                 ' Without the all-pages option, only the last page is signed, and the loop ends

@@ -326,6 +326,7 @@ err_Renamed:
                 ' The next page is read back from the file just written, so each new signature is
                 ' added on top of the earlier ones. Page 1 is read from the source file, and every
                 ' later page from the previous intermediate file.
+                reader.Close()
                 reader = New PdfReader(SignedCertificate.Substring(0, SignedCertificate.Length - 4) & iPage.ToString & ".pdf")
             Else
                 ' In single-pass mode, nothing happens until the last page, which is signed once

@@ -673,6 +673,7 @@ L0:
                 MakeFile.Close() ' the served port's signing leaves the output stream open
                 ' The next page is signed from the file just written, so its signature covers all
                 ' earlier ones.
+                readerToSign.Close()
                 readerToSign = New PdfReader(SignedCertificate.Substring(0, SignedCertificate.Length - 4) & page.ToString & ".pdf")
             Else
                 ' Without SignatureAllPages only the last page is signed, written straight to

@@ -310,6 +310,7 @@ Err_Handler:
                 ' Reopening on the file just written lets the next page's signature cover all
                 ' earlier ones. The loop count was taken from the source at the start, so it does
                 ' not change here.
+                objPdfRdr.Close()
                 objPdfRdr = New PdfReader(SignedCertificate.Substring(0, SignedCertificate.Length - 4) & iLoop.ToString & ".pdf")
             Else '************************************                     If Not All Pages
                 ' Without all-pages signing, only the last page is signed, and it is written

@@ -341,6 +341,7 @@ errHandler:
                 stamper.Dispose()
                 ' The next pass must read the file just written. Reading the original again would
                 ' drop the signatures already applied.
+                reader.Close()
                 reader = New PdfReader(SignedCertificate.Substring(0, SignedCertificate.Length - 4) & pgno.ToString() & ".pdf")
             Else
                 ' Without SignatureAllPages only the last page is signed, once, straight into

@@ -359,6 +359,7 @@ Err_Handler:
 
                 ' The next page is signed on top of the file just written, so that each pass keeps
                 ' all earlier signatures.
+                reader.Close()
                 reader = New PdfReader(SignedCertificate.Substring(0, SignedCertificate.Length - 4) + sharedi.ToString + ".pdf")
             Else
                 ' Without SignatureAllPages, only the last page gets a box. The output goes

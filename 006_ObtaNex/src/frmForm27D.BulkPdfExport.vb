@@ -348,6 +348,7 @@ ErrFill:
 
                 ' The file just written becomes the reader for the next page. This is why the next
                 ' page's signature is added on top of the earlier ones.
+                objReader.Close()
                 objReader = New PdfReader(SignedCertificate.Substring(0, SignedCertificate.Length - 4) & i.ToString & ".pdf")
 
             Else
