@@ -16,7 +16,8 @@ Partial Public Class frmForm130_16
         'Delete Data From Table TDS_TRACES_Form16_Payment_Summary
         strSQL = "Delete From TDS_TRACES_Form16_Payment_Summary " & _
                "Where AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & Microsoft.VisualBasic.Left(txtAY.Text, 4) & "' And FormType='16New-Corporate' And CertificateNo='" & Replace(strCertNo, "'", "''") & "'"
-        RunSql(strSQL)
+        Dim dtOld As DataTable = GetTable(Replace(strSQL, "Delete From", "Select * From"))
+        Dim blnDeleted As Boolean = RunSql(strSQL)
 
 
         'Retrieve Data From Table TDS_TRACES_Form16_Payment_Summary
@@ -336,7 +337,7 @@ Partial Public Class frmForm130_16
         End If
 
 
-        UpdateDataSet(strSQLPaymentSummary, dtPaymentSummary)
+        If UpdateDataSet(strSQLPaymentSummary, dtPaymentSummary) = False And blnDeleted Then Connect.RestoreRows(strSQLPaymentSummary, dtOld)
 
 
 L0:
@@ -344,6 +345,7 @@ L0:
 
 L1:
         MsgBox("Error at frmForm130_16 : ImportPaymentSummaryComputation " & vbCrLf & Err.Description, vbInformation)
+        If blnDeleted Then Connect.RestoreRows(strSQLPaymentSummary, dtOld)
         Resume L0
     End Sub
 End Class

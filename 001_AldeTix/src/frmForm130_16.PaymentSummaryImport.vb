@@ -32,7 +32,8 @@ Partial Public Class frmForm130_16
         ' the same first four characters of txtAY used in the select and in the new rows, or
         ' earlier rows would survive the delete.
         strSql = "Delete From TDS_TRACES_Form16_Payment_Summary Where AssesseeNo=" & Val(lblAssesseeNo.Text) & " And AY='" & Replace(Microsoft.VisualBasic.Left(txtAY.Text, 4), "'", "''") & "' And FormType='16New-24Q' And CertificateNo='" & Replace(strCertNo, "'", "''") & "'"
-        RunSql(strSql)
+        Dim dtOld As DataTable = GetTable(Replace(strSql, "Delete From", "Select * From"))
+        Dim blnDeleted As Boolean = RunSql(strSql)
         Dim dblAmtPaid1 As Double, dblAmtPaid2 As Double, dblAmtPaid3 As Double, dblAmtPaid4 As Double
         Dim dblTaxDeducted1 As Double, dblTaxDeducted2 As Double, dblTaxDeducted3 As Double, dblTaxDeducted4 As Double
         Dim dblTaxDeposited1 As Double, dblTaxDeposited2 As Double, dblTaxDeposited3 As Double, dblTaxDeposited4 As Double
@@ -314,14 +315,15 @@ Partial Public Class frmForm130_16
 
         ' Nothing is written to the summary table until this call. Up to here the new rows exist
         ' only in dtTable.
-        UpdateDataSet(strSelectSql, dtTable)
+        If UpdateDataSet(strSelectSql, dtTable) = False And blnDeleted Then Connect.RestoreRows(strSelectSql, dtOld)
 
 EndHandler:
         Exit Sub
-' Any runtime error in this method shows the error text in a message box and then leaves the
-' method. No error is passed back to the caller.
+' Any runtime error in this method shows the error text in a message box, writes back the rows
+' deleted at the start and then leaves the method. No error is passed back to the caller.
 MyErrHandler:
         MsgBox("Error at frmForm130_16 : ImportPaymentSummary " & vbCrLf & Err.Description, MsgBoxStyle.Information)
+        If blnDeleted Then Connect.RestoreRows(strSelectSql, dtOld)
         Resume EndHandler
     End Sub
 

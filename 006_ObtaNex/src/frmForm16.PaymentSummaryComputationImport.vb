@@ -15,7 +15,7 @@ Partial Public Class frmForm16
 #Region "Import Payment Summary for Quarter from earlier year Computation"
     Private Sub ImportPaymentSummaryComputation(ByVal strPAN As String, ByVal strEmployeeName As String, ByVal strCertNo As String, ByRef dblTotalTDSDeducted As Double, ByRef dblTotalTDSDeposited As Double)
         ' Any failure shows the message and leaves through ExitPart. If it happens after the
-        ' delete, the old summary rows are already gone, and the ByRef totals keep the caller's
+        ' delete, the old summary rows are written back, and the ByRef totals keep the caller's
         ' values because they are set only after all four quarters are read.
         On Error GoTo ErrPart
 
@@ -34,7 +34,8 @@ Partial Public Class frmForm16
 
         DataGateway.CheckDatabaseConnection()
 
-        Connect.RunSql(strSQL)
+        Dim dtOld As DataTable = Connect.GetTable(Replace(strSQL, "Delete From", "Select * From"))
+        Dim blnDeleted As Boolean = Connect.RunSql(strSQL)
 
         ' This runs after the delete, so it returns no rows, only the table's columns. NewRow
         ' below takes its columns from here, and every row saved at the end is a new row.
@@ -377,12 +378,13 @@ Partial Public Class frmForm16
 
         ' dt holds only the rows added above, all new, since the matching rows were deleted before
         ' it was loaded.
-        Connect.UpdateDataSet(strSummarySQL, dt)
+        If Connect.UpdateDataSet(strSummarySQL, dt) = False And blnDeleted Then Connect.RestoreRows(strSummarySQL, dtOld)
 
 ExitPart:
         Exit Sub
 ErrPart:
         MsgBox("Error at frmForm16 : ImportPaymentSummaryComputation " & vbCrLf & Err.Description, MsgBoxStyle.Information)
+        If blnDeleted Then Connect.RestoreRows(strSummarySQL, dtOld)
         Resume ExitPart
     End Sub
 

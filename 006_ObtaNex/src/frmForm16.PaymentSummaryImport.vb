@@ -25,7 +25,8 @@ Partial Public Class frmForm16
         ' read empty, and the four rows added below are the only rows for this certificate after
         ' the update.
         strSql = "Delete From TDS_TRACES_Form16_Payment_Summary Where AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & Replace(Strings.Left(txtAY.Text, 4), "'", "''") & "' And FormType='16-24Q' And CertificateNo='" & Replace(strCertNo, "'", "''") & "'"
-        RunSql(strSql)
+        Dim dtOld As DataTable = Connect.GetTable(Replace(strSql, "Delete From", "Select * From"))
+        Dim blnDeleted As Boolean = RunSql(strSql)
         Dim dblAmtPaidQ1 As Double
         Dim dblAmtPaidQ2 As Double
         Dim dblAmtPaidQ3 As Double
@@ -319,11 +320,12 @@ Partial Public Class frmForm16
         End If
         ' This saves only the rows added above, since the earlier delete left no existing rows in
         ' dtReport.
-        Connect.UpdateDataSet(strReportSql, dtReport)
+        If Connect.UpdateDataSet(strReportSql, dtReport) = False And blnDeleted Then Connect.RestoreRows(strReportSql, dtOld)
 L0:     Exit Sub
-' The error is only shown to the user and is not passed to the caller. Rows already deleted at the
-' start stay deleted if a later step fails.
+' The error is only shown to the user and is not passed to the caller. Rows deleted at the start
+' are written back if a later step fails.
 L1:     MsgBox("Error at frmForm16 : ImportPaymentSummary " & vbCrLf & Err.Description, MsgBoxStyle.Information)
+        If blnDeleted Then Connect.RestoreRows(strReportSql, dtOld)
         ' Resume L0 clears the error state and leaves through Exit Sub.
         Resume L0
     End Sub
