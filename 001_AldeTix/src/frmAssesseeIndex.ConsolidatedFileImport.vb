@@ -66,17 +66,14 @@ Partial Public Class frmAssesseeIndex
                 Fields = Split(strTextString, "^")
                 Select Case Trim(Fields(1))
                     Case "FH"
-                        ' An FH line whose fourth field is "C" is refused. Any other FH line jumps
-                        ' into the BH branch, so the first FH or BH line met supplies the client.
+                        ' An FH line whose fourth field is "C" is refused. Any other FH line is
+                        ' passed over, so the first BH line met supplies the client.
                         If Fields(3) = "C" Then
                             MsgBox("File selected is not a valid file. Only Original Return Text file or Consolidate File allowed.", MsgBoxStyle.Information)
                             objReader.Close()
                             Exit Sub
-                        Else
-                            GoTo HeaderFound
                         End If
                     Case "BH"
-HeaderFound:
                         ' The form is put into add mode first so that the values set below are the
                         ' ones btnSave_Click stores.
                         btnAdd_Click(sender, e)

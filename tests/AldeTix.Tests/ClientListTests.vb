@@ -83,4 +83,41 @@ Public Class ClientListTests
         Assert.Equal("ANDAMAN AND NICOBAR ISLANDS", CStr(Sql("Select StateName From TDS_TDSAuthority Where AssesseeNo=" & second)))
         Assert.Equal("SECONDDSC", CStr(Sql("Select UserIDForDSC From TDS_DSC Where AssesseeNo=" & second)))
     End Sub
+
+    ' A deductor is added from a return text file: its FH line comes first, and the client is the
+    ' one its BH line names.
+    <Fact>
+    Public Sub ADeductorIsAddedFromTheBatchHeaderOfAReturnTextFile()
+        Program.Start()
+        Const filePan As String = "AAAPC1234C"
+        Sql("Delete From TDS_AssesseeInfo Where PAN='" & filePan & "'")
+        Dim bh(68) As String
+        bh(0) = "2" : bh(1) = "BH" : bh(12) = "PNEC12345C" : bh(14) = filePan : bh(18) = "ASHA RANI DESAI"
+        bh(24) = "PUNE" : bh(25) = "19" : bh(26) = "411001" : bh(31) = "Q" : bh(32) = "ASHA DESAI"
+        Dim text = Path.Combine(Path.GetTempPath(), "h5-deductor.txt")
+        File.WriteAllLines(text, {"1^FH^NS1^R^01042025^1^D^PNEC12345C^1^AldeTix^^^^^^^^", String.Join("^", bh)})
+        Dim kept = Ui.DialogHandler
+        Ui.DialogHandler = Function(d As Form)
+                               Dim all As New List(Of Control)
+                               Dim walk As Action(Of Control) = Sub(c)
+                                                                    all.Add(c)
+                                                                    For Each k As Control In c.Controls : walk(k) : Next
+                                                                End Sub
+                               walk(d)
+                               Dim name = all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                               Dim open = all.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Open")
+                               If name Is Nothing OrElse open Is Nothing Then Return kept IsNot Nothing AndAlso kept(d)
+                               name.Text = text
+                               open.PerformClick()
+                               Return True
+                           End Function
+        Ui.Messages.Clear()
+        Try
+            Ui.Run(Sub() Click(Ctl(Of PictureBox)(DefaultForm("frmAssesseeIndex"), "picAddDeductorFromTextConsolidateFile")))
+        Finally
+            Ui.DialogHandler = kept
+        End Try
+        Assert.Contains("Added Successfully", Ui.Messages)
+        Assert.Equal("ASHA RANI DESAI", CStr(Sql("Select Assessee_Name From TDS_AssesseeInfo Where PAN='" & filePan & "'")))
+    End Sub
 End Class
