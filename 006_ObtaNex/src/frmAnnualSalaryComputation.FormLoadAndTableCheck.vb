@@ -274,19 +274,20 @@ L1:
             strsql = "SELECT Table_name as TablesName from information_schema.tables where Table_name ='" & strTableName & "'"
             If Getsqlvalue(strsql, Nothing).ToString <> "" Then
                 On Error Resume Next
-                ' Same column list as the SQL Server branch; keep the two in step.
-                strsql = "Alter Table [" & strTableName & "] Add [WhetherHRAClaim] [nvarchar](3) NULL," &
-                    "[PANOfLandlord1] [nvarchar](20) NULL,[NameOfLandlord1] [nvarchar](max) NULL," &
-                    "[PANOfLandlord2] [nvarchar](20) NULL,[NameOfLandlord2] [nvarchar](max) NULL," &
-                    "[WhetherInterestPaidToLender] [nvarchar](3) NULL," &
-                    "[PANOfLender1] [nvarchar](20) NULL,[NameOfLender1] [nvarchar](max) NULL," &
-                    "[PANOfLender2] [nvarchar](20) NULL,[NameOfLender2] [nvarchar](max) NULL," &
-                    "[WhetherContributionsPaidByTrusteesSuperannuationFund] [nvarchar](3) NULL," &
-                    "[NameOfSuperannuationFund] [nvarchar](max) NULL," &
-                    "[DateFromWhichContributed] [nvarchar](20) NULL,[DateToWhichContributed] [nvarchar](20) NULL," &
-                    "[AmountOfContributionRepaid] [float] NULL,[AverageRateOfDeductionOfTax] [float] NULL," &
-                    "[AmountOfTaxDeductedOnSuperannuationFund] [float] NULL," &
-                    "[GrossTotalIncomeIncludingContribution] [float] NULL"
+                ' Same column list as the SQL Server branch, in MySQL's form as in the CREATE below;
+                ' keep them in step.
+                strsql = "Alter Table `" & strTableName & "` Add (WhetherHRAClaim nvarchar(3) NULL," &
+                    "PANOfLandlord1 nvarchar(20) NULL,NameOfLandlord1 nvarchar(500) NULL," &
+                    "PANOfLandlord2 nvarchar(20) NULL,NameOfLandlord2 nvarchar(500) NULL," &
+                    "WhetherInterestPaidToLender nvarchar(3) NULL," &
+                    "PANOfLender1 nvarchar(20) NULL,NameOfLender1 nvarchar(500) NULL," &
+                    "PANOfLender2 nvarchar(20) NULL,NameOfLender2 nvarchar(500) NULL," &
+                    "WhetherContributionsPaidByTrusteesSuperannuationFund nvarchar(3) NULL," &
+                    "NameOfSuperannuationFund nvarchar(500) NULL," &
+                    "DateFromWhichContributed nvarchar(20) NULL,DateToWhichContributed nvarchar(20) NULL," &
+                    "AmountOfContributionRepaid Double NULL,AverageRateOfDeductionOfTax Double NULL," &
+                    "AmountOfTaxDeductedOnSuperannuationFund Double NULL," &
+                    "GrossTotalIncomeIncludingContribution Double NULL)"
 
                 RunSqlResumeNext(strsql)
 

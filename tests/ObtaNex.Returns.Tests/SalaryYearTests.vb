@@ -111,6 +111,30 @@ Public Class SalaryYearTests
         Assert.Equal(1L, CLng(Sql("Select Count(*) From information_schema.columns Where table_name='TDS_AnnualSalaryTDSTransaction_2017_2018' And column_name='WhetherHRAClaim'")))
     End Sub
 
+    ' A 2017-2018 table kept from before the HRA and superannuation columns gets them when the older computation opens on MySQL.
+    <Fact>
+    Public Sub AnnualComputationBefore2018_AddsTheNewColumnsToAnOlderYearsTable()
+        Dim added = {"WhetherHRAClaim", "PANOfLandlord1", "NameOfLandlord1", "PANOfLandlord2", "NameOfLandlord2", "WhetherInterestPaidToLender",
+            "PANOfLender1", "NameOfLender1", "PANOfLender2", "NameOfLender2", "WhetherContributionsPaidByTrusteesSuperannuationFund",
+            "NameOfSuperannuationFund", "DateFromWhichContributed", "DateToWhichContributed", "AmountOfContributionRepaid",
+            "AverageRateOfDeductionOfTax", "AmountOfTaxDeductedOnSuperannuationFund", "GrossTotalIncomeIncludingContribution"}
+        NewAssessee()
+        Sql("Drop Table If Exists TDS_AnnualSalaryTDSTransaction_2017_2018")
+        Sql("Create Table TDS_AnnualSalaryTDSTransaction_2017_2018 (ID bigint NOT NULL AUTO_INCREMENT, AssesseeNo bigint NULL, ReturnType nvarchar(10) NULL, EmployeeName nvarchar(150) NULL, PAN nvarchar(20) NULL, PRIMARY KEY (ID))")
+        Ui.Run(Sub() Click(List(), "lbl24Q4_Click"))
+        Dim q4 = OpenForm("frmSalaryTDSComputation")
+        Ui.Run(Sub()
+                   Field(Of Control)(q4, "lblFY").Text = "2017-2018"
+                   Click(q4, "btnF12_Click")
+               End Sub)
+        Dim annual = OpenForm("frmAnnualSalaryComputation")
+        Ui.Run(Sub()
+                   annual.Close()
+                   q4.Close()
+               End Sub)
+        Assert.Equal(CLng(added.Length), CLng(Sql("Select Count(*) From information_schema.columns Where table_name='TDS_AnnualSalaryTDSTransaction_2017_2018' And column_name In ('" & String.Join("','", added) & "')")))
+    End Sub
+
     ' Delete All in one deductor's computation leaves another deductor's year alone.
     <Fact>
     Public Sub AnnualComputation_DeleteAllKeepsOtherDeductorsRows()
