@@ -141,9 +141,10 @@ L1:         MsgBox("Error at frmForm10G: checkForm10GTable " & vbCrLf & Err.Desc
         ' Saving replaces rather than updates. Any existing row for this assessee and financial
         ' year is removed first, so each (AssesseeNo, FY) pair ends up with exactly one row. Val
         ' turns non-numeric label text into 0, and doubling single quotes keeps the FY literal
-        ' intact.
+        ' intact. The row is read before the delete so that a failed insert can put it back.
         SqlStr = "Delete From TDS_Form10G Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And FY='" & Replace(lblFY.Text, "'", "''") & "'"
-        Call RunSql(SqlStr)
+        Dim dtOld As DataTable = GetTable(Replace(SqlStr, "Delete From", "Select * From"))
+        Dim blnDeleted As Boolean = RunSql(SqlStr)
 
         ' This runs after the delete, so the select comes back with no rows. The table only
         ' supplies the column layout for NewRow, and the same SQL is passed to UpdateDataSet along
@@ -191,10 +192,11 @@ L1:         MsgBox("Error at frmForm10G: checkForm10GTable " & vbCrLf & Err.Desc
         drForm10G("AckPlace") = txtAckPlace.Text
 
         tblForm10G.Rows.Add(drForm10G)
-        If Not UpdateDataSet(SqlStr, tblForm10G) Then blnSaveFailed = True
+        If Not UpdateDataSet(SqlStr, tblForm10G) Then blnSaveFailed = True : RestoreRows(SqlStr, dtOld)
 L0:        Exit Sub
 L1:        blnSaveFailed = True
         MsgBox("Error at frmForm10G : SaveForm10G " & vbCrLf & Err.Description, MsgBoxStyle.Information)
+        If blnDeleted Then RestoreRows(SqlStr, dtOld)
         Resume L0
     End Sub
     ''' <summary>
