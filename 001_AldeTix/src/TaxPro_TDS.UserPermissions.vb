@@ -485,14 +485,15 @@ EH:
         End With
         With exp1
             ' The page posts back after each field change, so every step below waits first for
-            ' Busy to clear and then for READYSTATE_COMPLETE before touching the document.
+            ' Busy to clear and then for READYSTATE_COMPLETE before touching the document. The
+            ' tests sit at the loops' ends, so a closed window, whose reads raise errors, ends them.
             .Navigate("https://onlineservices.tin.egov-nsdl.com/TIN/inputPageForOrgDetails.do;jsessionid=2CC4204A963FCD6519CF9AB649FA25AC.tomcat4")
-            Do While .Busy
+            Do
                 Windows.Forms.Application.DoEvents()
-            Loop
-            Do Until .ReadyState = SHDocVw.tagREADYSTATE.READYSTATE_COMPLETE
+            Loop While .Busy
+            Do
                 Windows.Forms.Application.DoEvents()
-            Loop
+            Loop Until .ReadyState = SHDocVw.tagREADYSTATE.READYSTATE_COMPLETE
             .Document.Forms("organisationDetailsForm").elements("tanOfOrg").Value = strTAN
             .Document.Forms("organisationDetailsForm").elements("tanOfOrg").focus() 'enters tan
             ' Setting Value alone does not fire the page's own handlers. Focus, LostFocus and a
@@ -501,28 +502,28 @@ EH:
             SendKeys.Send("{TAB}")
             Sleep(100)
 
-            Do While .Busy
+            Do
                 Windows.Forms.Application.DoEvents()
-            Loop
-            Do Until .ReadyState = SHDocVw.tagREADYSTATE.READYSTATE_COMPLETE
+            Loop While .Busy
+            Do
                 Windows.Forms.Application.DoEvents()
-            Loop
+            Loop Until .ReadyState = SHDocVw.tagREADYSTATE.READYSTATE_COMPLETE
             .Document.Forms("organisationDetailsForm").elements("category").Value = "K"
-            Do While .Busy
+            Do
                 Windows.Forms.Application.DoEvents()
-            Loop
-            Do Until .ReadyState = SHDocVw.tagREADYSTATE.READYSTATE_COMPLETE
+            Loop While .Busy
+            Do
                 Windows.Forms.Application.DoEvents()
-            Loop
+            Loop Until .ReadyState = SHDocVw.tagREADYSTATE.READYSTATE_COMPLETE
 
             .Document.Forms("organisationDetailsForm").elements("category").focus()
             Sleep(100)
-            Do While .Busy
+            Do
                 Windows.Forms.Application.DoEvents()
-            Loop
-            Do Until .ReadyState = SHDocVw.tagREADYSTATE.READYSTATE_COMPLETE
+            Loop While .Busy
+            Do
                 Windows.Forms.Application.DoEvents()
-            Loop
+            Loop Until .ReadyState = SHDocVw.tagREADYSTATE.READYSTATE_COMPLETE
             retTAN = ""
             ' The page's verdict is the text of the element with id "flag". Asterisks around it
             ' are stripped before matching.

@@ -85,13 +85,14 @@ Partial Module GalreRen_TDS
         objIE.Navigate("https://onlineservices.tin.egov-nsdl.com/TIN/inputPageForOrgDetails.do;jsessionid=2CC4204A963FCD6519CF9AB649FA25AC.tomcat4")
 
         ' These waits have no time limit. They return only once the page is not busy and
-        ' ReadyState is 4 (complete).
-        While objIE.Busy
+        ' ReadyState is 4 (complete), or once the window fails and its property reads raise
+        ' errors: the test sits at the loop's end, so Resume Next leaves the loop.
+        Do
             System.Windows.Forms.Application.DoEvents()
-        End While
-        While objIE.ReadyState <> 4
+        Loop While objIE.Busy
+        Do
             System.Windows.Forms.Application.DoEvents()
-        End While
+        Loop While objIE.ReadyState <> 4
 
         objIE.Document.Forms("organisationDetailsForm").elements("tanOfOrg").Value = strTAN
         objIE.Document.Forms("organisationDetailsForm").elements("tanOfOrg").focus()
@@ -100,31 +101,31 @@ Partial Module GalreRen_TDS
         ' triggered by the new TAN start before Busy and ReadyState are checked.
         System.Windows.Forms.SendKeys.Send("{TAB}")
         Sleep(100)
-        While objIE.Busy
+        Do
             System.Windows.Forms.Application.DoEvents()
-        End While
-        While objIE.ReadyState <> 4
+        Loop While objIE.Busy
+        Do
             System.Windows.Forms.Application.DoEvents()
-        End While
+        Loop While objIE.ReadyState <> 4
         objIE.Document.Forms("organisationDetailsForm").elements("category").Value = "K"
-        While objIE.Busy
+        Do
             System.Windows.Forms.Application.DoEvents()
-        End While
-        While objIE.ReadyState <> 4
+        Loop While objIE.Busy
+        Do
             System.Windows.Forms.Application.DoEvents()
-        End While
+        Loop While objIE.ReadyState <> 4
         objIE.Document.Forms("organisationDetailsForm").elements("category").focus()
 
         Sleep(100)
 
 
-        While objIE.Busy
+        Do
             System.Windows.Forms.Application.DoEvents()
-        End While
+        Loop While objIE.Busy
 
-        While objIE.ReadyState <> 4
+        Do
             System.Windows.Forms.Application.DoEvents()
-        End While
+        Loop While objIE.ReadyState <> 4
 
         RetunMessage = ""
         RetunMessage = objIE.Document.GetElementById("flag").innertext
