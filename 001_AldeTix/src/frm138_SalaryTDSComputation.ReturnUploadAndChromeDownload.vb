@@ -210,8 +210,8 @@ Partial Public Class frm138_SalaryTDSComputation
         Next
 
         ' The search window ends on the later of today and the latest challan date, and starts
-        ' exactly one year before that.
-        Dim dtFrom As String = dteEndDate.AddYears(-1).ToString("dd/MM/yyyy")
+        ' at the start date worked out above (one year before the end when no challan is dated).
+        Dim dtFrom As String = If(k = 1, dteEndDate.AddYears(-1), dteStartDate).ToString("dd/MM/yyyy")
         Dim dtTo As String = dteEndDate.ToString("dd/MM/yyyy")
 
         driver.PerformsendKeysByName("TAN_NO", frmAssesseeIndex.txtTAN.Text)
@@ -226,7 +226,7 @@ Partial Public Class frm138_SalaryTDSComputation
         driver.PerformsendKeysByName("TAN_TO_DT_YY", Microsoft.VisualBasic.Right(dtTo, 4))
         driver.PerformDropdownselectByValueByName("TAN_TO_DT_MM", Microsoft.VisualBasic.Mid(dtTo, 4, 2))
 
-        driver.PerformButtonClickByName("TAN_TO_DT_YY")
+        driver.PerformButtonClickByName("DOWLOADFILE")
 
         driver.DisposeForDriver(strWebbrowser)
 L0:
