@@ -273,16 +273,8 @@ Partial Public Class frmTDSChart
             sprTCSFY18.Visible = False
             sprNonSalary.Dock = DockStyle.Fill
         ElseIf frmAssesseeIndex.cboFY.Text < "2024-2025" Then
-            sprNonSalaryFY18.Visible = True
-            sprNonSalaryFY18.BringToFront()
             sprproposedTDSRate.Visible = False
-            sprNonSalary.Visible = False
-            sprSalary.Visible = False
-            sprSalaryFY18.Visible = False
-            sprDueDateChart.Visible = False
-            sprTCS.Visible = False
-            sprTCSFY18.Visible = False
-            sprNonSalaryFY18.Dock = DockStyle.Fill
+            RadioButton2_CheckedChanged(sender, e)
         Else
             sprproposedTDSRate.Visible = True
             sprproposedTDSRate.BringToFront()
