@@ -95,8 +95,8 @@ Partial Public Class frm140_NonSalaryTDS
 
         Dim mFromDat As String, mToDate As String
         ' The site's range runs from the earliest challan date to the latest (twelve months back
-        ' from today when no challan is dated). Both strings are dd/MM/yyyy, so characters 1-2 are the day, 4-5 the month and the
-        ' last four the year.
+        ' from today when no challan is dated). Both strings are dd/MM/yyyy, so characters 1-2 are
+        ' the day, 4-5 the month and the last four the year.
         mFromDat = If(iNotValidDateCount = 1, mLatestDt.AddYears(-1), mEarliestDt).ToString("dd/MM/yyyy")
         mToDate = mLatestDt.ToString("dd/MM/yyyy")
         WebBrowser1.Document.getElementById("TAN_FROM_DT_DD").Value = Strings.Left(mFromDat, 2)

@@ -86,8 +86,8 @@ Partial Public Class frm144_NonSalaryNonResidence
 
         Dim strmin, strmax As String
         ' The from-date is dtmin (one year before dtmax when no challan is dated), and dtmax is
-        ' today or the latest challan date found. It is written as dd/MM/yyyy, so the left two characters are the day, Mid(4,
-        ' 2) is the month and the right four are the year.
+        ' today or the latest challan date found. It is written as dd/MM/yyyy, so the left two
+        ' characters are the day, Mid(4, 2) is the month and the right four are the year.
         strmin = If(cnt = 1, dtmax.AddYears(-1), dtmin).ToString("dd/MM/yyyy")
         strmax = dtmax.ToString("dd/MM/yyyy")
 

@@ -34,7 +34,8 @@ Partial Public Class frmForm130_16
         ' Existing annexure rows for this assessee, year, form type and certificate are deleted
         ' first, so running the import again replaces the rows rather than adding duplicates. The
         ' delete runs even if the year's transaction table is missing, which leaves the annexure
-        ' empty for this certificate; if the import fails later the rows read before it are written back.
+        ' empty for this certificate; if the import fails later the rows read before it are
+        ' written back.
         sSql = "Delete From TDS_TRACES_AnnexureI_BIN_Details_16 Where AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & Strings.Left(txtAY.Text, 4) & "' And FormType='16New-Corporate' And CertificateNo='" & strCertNoSql & "'"
         Dim dtOld As DataTable = GetTable(Replace(sSql, "Delete From", "Select * From"))
         Dim blnDeleted As Boolean = RunSql(sSql)

@@ -308,8 +308,8 @@ Partial Public Class frmNonSalaryTDS
         Next i
 
         ' The search range starts at dtfrom; with no dated challan it is one year back from the
-        ' to-date, so 15/07/2025 gives 15/07/2024 to 15/07/2025. Day, month and year are then cut from fixed positions 1–2, 4–5 and the last
-        ' four characters.
+        ' to-date, so 15/07/2025 gives 15/07/2024 to 15/07/2025. Day, month and year are then cut
+        ' from fixed positions 1–2, 4–5 and the last four characters.
         Dim TAN_FROM_DT_DD As String = If(iCount = 1, dtDateTo.AddYears(-1), dtfrom).ToString("dd/MM/yyyy")
         Dim TAN_TO_DT_DD As String = dtDateTo.ToString("dd/MM/yyyy")
 
