@@ -92,11 +92,9 @@ Public Class SalaryYearTests
         Assert.Equal(0L, CLng(Sql("Select Count(*) From `TDS_AnnualSalaryTDSTransaction_" & fy.Replace("-", "_") & "` Where AssesseeNo=" & no)))
     End Sub
 
-    ' A year before 2018-2019 opens the older computation (F12), which makes the year's table on MySQL.
-    <Fact>
-    Public Sub AnnualComputationBefore2018_MakesTheYearsTable()
-        NewAssessee()
-        Sql("Drop Table If Exists TDS_AnnualSalaryTDSTransaction_2017_2018")
+    ' The fourth quarter's 24Q screen, set to 2017-2018, opens the older annual computation (F12);
+    ' both are closed again.
+    Private Sub OpenTheOlderComputationFor2017()
         Ui.Run(Sub() Click(List(), "lbl24Q4_Click"))
         Dim q4 = OpenForm("frmSalaryTDSComputation")
         Ui.Run(Sub()
@@ -108,6 +106,14 @@ Public Class SalaryYearTests
                    annual.Close()
                    q4.Close()
                End Sub)
+    End Sub
+
+    ' A year before 2018-2019 opens the older computation (F12), which makes the year's table on MySQL.
+    <Fact>
+    Public Sub AnnualComputationBefore2018_MakesTheYearsTable()
+        NewAssessee()
+        Sql("Drop Table If Exists TDS_AnnualSalaryTDSTransaction_2017_2018")
+        OpenTheOlderComputationFor2017()
         Assert.Equal(1L, CLng(Sql("Select Count(*) From information_schema.columns Where table_name='TDS_AnnualSalaryTDSTransaction_2017_2018' And column_name='WhetherHRAClaim'")))
     End Sub
 
@@ -121,17 +127,7 @@ Public Class SalaryYearTests
         NewAssessee()
         Sql("Drop Table If Exists TDS_AnnualSalaryTDSTransaction_2017_2018")
         Sql("Create Table TDS_AnnualSalaryTDSTransaction_2017_2018 (ID bigint NOT NULL AUTO_INCREMENT, AssesseeNo bigint NULL, ReturnType nvarchar(10) NULL, EmployeeName nvarchar(150) NULL, PAN nvarchar(20) NULL, PRIMARY KEY (ID))")
-        Ui.Run(Sub() Click(List(), "lbl24Q4_Click"))
-        Dim q4 = OpenForm("frmSalaryTDSComputation")
-        Ui.Run(Sub()
-                   Field(Of Control)(q4, "lblFY").Text = "2017-2018"
-                   Click(q4, "btnF12_Click")
-               End Sub)
-        Dim annual = OpenForm("frmAnnualSalaryComputation")
-        Ui.Run(Sub()
-                   annual.Close()
-                   q4.Close()
-               End Sub)
+        OpenTheOlderComputationFor2017()
         Assert.Equal(CLng(added.Length), CLng(Sql("Select Count(*) From information_schema.columns Where table_name='TDS_AnnualSalaryTDSTransaction_2017_2018' And column_name In ('" & String.Join("','", added) & "')")))
     End Sub
 
