@@ -123,9 +123,11 @@ Line2:
         Call checkForm10ITable()
 
         ' Deleting and then inserting keeps one row per AssesseeNo and AY. A second save replaces
-        ' the first instead of adding a duplicate.
+        ' the first instead of adding a duplicate. The row is read before the delete so that a
+        ' failed insert can put it back.
         strSQL = "delete From TDS_Form10I Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(lblAY.Text, "'", "''") & "'"
-        RunSql(strSQL)
+        Dim dtOld As DataTable = GetTable(Replace(strSQL, "delete From", "Select * From"))
+        Dim blnDeleted As Boolean = RunSql(strSQL)
 
         ' After the delete, this select returns no rows. It supplies the column schema for NewRow
         ' and the command that UpdateDataSet uses to write the new row.
@@ -153,13 +155,14 @@ Line2:
         drwForm10ISave.Item("PlaceVerify2") = txtPlaceVerify2.Text
         drwForm10ISave.Item("DateVerify2") = mskDate2.Text
         tblForm10ISave.Rows.Add(drwForm10ISave)
-        If Not UpdateDataSet(strSQL, tblForm10ISave) Then blnSaveFailed = True
+        If Not UpdateDataSet(strSQL, tblForm10ISave) Then blnSaveFailed = True : RestoreRows(strSQL, dtOld)
 
 Line1:
         Exit Sub
 Line2:
         blnSaveFailed = True
         MsgBox("Error at frmForm10I : SaveForm10I " & vbCrLf & Err.Description, MsgBoxStyle.Information)
+        If blnDeleted Then RestoreRows(strSQL, dtOld)
         Resume Line1
     End Sub
     ''' <summary>
