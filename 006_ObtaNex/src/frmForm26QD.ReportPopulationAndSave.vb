@@ -268,8 +268,8 @@ L1:
     End Sub
 
     Private Sub SaveForm26QD()
-        ' An error at any step jumps to L1 and skips every later step. Deletes and updates already
-        ' run stay in place, so the main row can exist without its detail rows.
+        ' An error at any step jumps to L1 and skips every later step. Rows read before each
+        ' delete are written back for a table whose new rows were not written.
         On Error GoTo L1
         blnSaveFailed = False
         Dim dtbADV As DataTable
@@ -280,7 +280,8 @@ L1:
         ' select runs after the delete with the same filter, so it returns no rows. The table only
         ' supplies the column layout for the new row.
         strsql = "delete From TDS_Form26QD Where AssesseeNo = " & lnAssesseeNo.ToString() & " And FY = '" & Replace(Me.lblFY.Text, "'", "''") & "' And ForMonth='" & Replace(Me.cboMonth.Text, "'", "''") & "'"
-        Call Connect.RunSql(strsql)
+        Dim dtOld As DataTable = Connect.GetTable(Replace(strsql, "delete From", "Select * From"))
+        Dim blnDeleted As Boolean = Connect.RunSql(strsql)
 
         strsql = "Select * From TDS_Form26QD Where AssesseeNo = " & lnAssesseeNo.ToString() & " And FY = '" & Replace(Me.lblFY.Text, "'", "''") & "' And ForMonth='" & Replace(Me.cboMonth.Text, "'", "''") & "'"
         dtbADV = Connect.GetTable(strsql)
@@ -347,14 +348,16 @@ L1:
 
         dtbADV.Rows.Add(drADV)
 
-        Call Connect.UpdateDataSet(strsql, dtbADV)
+        If Not Connect.UpdateDataSet(strsql, dtbADV) Then blnSaveFailed = True : Connect.RestoreRows(strsql, dtOld)
+        blnDeleted = False ' the main row is written or put back
 
         Dim lnI As Short
 
         ' Detail rows are replaced the same way as the main row: delete by the three key columns,
         ' then reload an empty table for its columns.
         strsql = "Delete From TDS_Form26QDDetails Where AssesseeNo = " & lnAssesseeNo.ToString() & " And FY ='" & Replace(Me.lblFY.Text, "'", "''") & "' And ForMonth='" & Replace(Me.cboMonth.Text, "'", "''") & "' "
-        Call Connect.RunSql(strsql)
+        Dim dtOldDetails As DataTable = Connect.GetTable(Replace(strsql, "Delete From", "Select * From"))
+        Dim blnDetailsDeleted As Boolean = Connect.RunSql(strsql)
 
         strsql = "Select * From TDS_Form26QDDetails Where AssesseeNo = " & lnAssesseeNo.ToString() & " And FY ='" & Replace(Me.lblFY.Text, "'", "''") & "' And ForMonth='" & Replace(Me.cboMonth.Text, "'", "''") & "' "
         dtbADV = New DataTable
@@ -374,13 +377,15 @@ L1:
             drADV("DateOfDeduction") = sprPaymentDetails_Sheet1.Cells(lnI, 4).Text
             dtbADV.Rows.Add(drADV)
         Next
-        Call Connect.UpdateDataSet(strsql, dtbADV)
+        If Not Connect.UpdateDataSet(strsql, dtbADV) Then blnSaveFailed = True : Connect.RestoreRows(strsql, dtOldDetails)
 
 L0:
         Exit Sub
 L1:
         MsgBox("Error at frmForm26QD : SaveForm26QD " & vbCrLf & Err.Description, vbInformation)
         blnSaveFailed = True
+        If blnDeleted Then Connect.RestoreRows(strsql, dtOld)
+        If blnDetailsDeleted Then Connect.RestoreRows(strsql, dtOldDetails)
         Resume L0
     End Sub
     Private Sub ClearForm()
