@@ -249,9 +249,8 @@ Err_Handler:
                 End If
 
                 If lstSecMaster.Count > 0 Then
-                    ' If no master entry matches the section, Deductorlist is Nothing. The next
-                    ' access then jumps to the handler before the update, so none of the import is
-                    ' saved.
+                    ' If no master entry matches the section, Deductorlist is Nothing and the row
+                    ' is saved with its section, nature and return code unset.
                     Dim Deductorlist = lstSecMaster.FirstOrDefault(Function(sec) sec.TDSSection = TDSSection)
 
                     ' 194I(a) and 194I(b) are split here, before the master lookup is used. Both
@@ -265,7 +264,7 @@ Err_Handler:
                         dr("TDSSection") = "194I"
                         dr("NatureOfPayment") = "Rent of Land or Building or Furniture or Fitting u/s -194I"
                         dr("ReturnSecCode") = "4IB"
-                    Else
+                    ElseIf Deductorlist IsNot Nothing Then
                         dr("TDSSection") = Deductorlist.TDSSection
 
                         If Deductorlist.TDSSection = "194C" Then

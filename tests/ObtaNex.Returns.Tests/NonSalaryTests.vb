@@ -122,4 +122,42 @@ Public Class NonSalaryTests
                End Sub)
         Assert.Equal("1040|48960", CStr(Sql("Select Concat(Round(TotalTDS),'|',Round(AmtAfterTDS)) From `TDS_NonSalaryTDSTransaction_" & fy & "` Where AssesseeNo=" & no & " And DeducteeName='SUPPLIER CESS'")))
     End Sub
+    ' An Excel sheet imported with one row whose section is not in the form's section list (194Z
+    ' typed for 194C): the other row is saved all the same, and that row comes in without a section.
+    <Fact>
+    Public Sub Form26Q_ImportSavesRowsBesideAnUnknownSection()
+        Dim no = NewAssessee()
+        Ui.Run(Sub() Click(List(), "lbl26Q1_Click"))
+        Dim f = OpenForm("frmNonSalaryTDS")
+        Dim fy = Ui.Run(Function() Field(Of Control)(f, "lblFY").Text)
+        ' The sheet as a workbook (the parts the reader needs): a header row, then two payments.
+        Dim day = "15/05/" & fy.Substring(0, 4)
+        Dim rows = {({"Branch", "Section", "Name", "PAN", "Status", "Paid", "Deducted", "Amount", "", "Rate", "TDS", "Surcharge", "Cess", "Reason", "Certificate"}),
+                    ({"", "194C", "IMPORT ONE", "AAAPI1234I", "", day, day, "50000", "", "2", "1000", "0", "0", "", ""}),
+                    ({"", "194Z", "IMPORT TWO", "AAAPJ1234J", "", day, day, "30000", "", "2", "600", "0", "0", "", ""})}
+        Dim rel = "http://schemas.openxmlformats.org/officeDocument/2006/relationships"
+        Dim parts = {({"xl/workbook.xml", "<workbook xmlns=""http://schemas.openxmlformats.org/spreadsheetml/2006/main"" xmlns:r=""" & rel & """><sheets><sheet name=""Sheet1"" sheetId=""1"" r:id=""rId1""/></sheets></workbook>"}),
+                     ({"xl/_rels/workbook.xml.rels", "<Relationships xmlns=""http://schemas.openxmlformats.org/package/2006/relationships""><Relationship Id=""rId1"" Type=""" & rel & "/worksheet"" Target=""worksheets/sheet1.xml""/></Relationships>"}),
+                     ({"xl/worksheets/sheet1.xml", "<worksheet xmlns=""http://schemas.openxmlformats.org/spreadsheetml/2006/main""><sheetData>" &
+                       String.Concat(rows.Select(Function(r) "<row>" & String.Concat(r.Select(Function(v) "<c t=""inlineStr""><is><t>" & v & "</t></is></c>")) & "</row>")) & "</sheetData></worksheet>"})}
+        Dim xls = Path.Combine(Path.GetTempPath(), "h4import-" & no & ".xls")
+        Using zs As New ZipOutputStream(File.Create(xls))
+            For Each part In parts
+                zs.PutNextEntry(New ZipEntry(part(0)))
+                Dim data = Text.Encoding.UTF8.GetBytes(part(1))
+                zs.Write(data, 0, data.Length)
+            Next
+        End Using
+        Ui.Messages.Clear()
+        Dim before = Ui.DialogHandler
+        Ui.DialogHandler = Function(d As Form) AnswerFileDialog(d, xls, "Open") OrElse before(d)
+        Try
+            Ui.Run(Sub() Click(f, "btnImportExcel_Click"))
+        Finally
+            Ui.DialogHandler = before
+            File.Delete(xls)
+        End Try
+        Assert.Equal({"Imported Successfully. Press F6 to refresh the Transactions"}, Ui.Messages)
+        Assert.Equal("IMPORT ONE|94C|1000,IMPORT TWO||600", CStr(Sql("Select Group_Concat(Concat(DeducteeName,'|',IfNull(ReturnSecCode,''),'|',Round(TDS)) Order By DeducteeName) From `TDS_NonSalaryTDSTransaction_" & fy & "` Where AssesseeNo=" & no)))
+    End Sub
 End Class
