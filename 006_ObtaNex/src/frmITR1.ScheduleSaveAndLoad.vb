@@ -159,10 +159,11 @@ L1:     MsgBox("Error at frmITR1 : SaveScheduleBA " & vbCrLf & Err.Description, 
         ' that many and no blank row, so 7 accounts give 7 rows.
         If tblAppGrid.Rows.Count >= 5 Then
             ' Setting the count to 0 first clears the cells of the previous load before the
-            ' resize.
+            ' resize; the same is done for fewer accounts.
             sprBA_Sheet1.RowCount = 0
             sprBA_Sheet1.RowCount = tblAppGrid.Rows.Count
         Else
+            sprBA_Sheet1.RowCount = 0
             sprBA_Sheet1.RowCount = 5
         End If
 

@@ -44,7 +44,8 @@ End Class
 ' ITR-1: a state typed, an employer category chosen, a bank account (IFSC code, bank and
 ' account number with its leading zeros in their columns), the salary TDS schedule (each employer's
 ' TAN in its column), two taxes-paid rows (BSR code and challan number with their leading zeros) and
-' two TCS rows are kept by Save and come back when the return is opened again.
+' two TCS rows are kept by Save and come back when the return is opened again; accounts of the
+' original return leave the grid when Revised is chosen.
 Public Class ITR1ScheduleTests
     <Fact>
     Public Sub Schedules_AreKept()
@@ -80,6 +81,27 @@ Public Class ITR1ScheduleTests
                    Assert.Equal({"2001", "1201"}, {Field(Of Control)(f, "txtAdvTotal").Text, Field(Of Control)(f, "txtTotalTCS").Text})
                    Assert.Equal({"KARNATAKA", "PSU"}, {Field(Of Control)(f, "cboState").Text, Field(Of Control)(f, "cboEmployerCategory").Text})
                End Sub)
+        Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error"))
+        CloseForm("frmITR1")
+    End Sub
+
+    ' Two bank accounts saved with the original return do not stay in the grid when Revised is
+    ' chosen, which has none; an account typed there is saved under Revised.
+    <Fact>
+    Public Sub BankAccounts_OfOriginal_AreNotShownForRevised()
+        Dim no = TheAssessee()
+        Dim f = OpenByMenu("ToolStripMenuItem9_Click", "frmITR1")
+        Ui.Run(Sub()
+                   Dim ba = Field(Of FarPoint.Win.Spread.SheetView)(f, "sprBA_Sheet1")
+                   ba.Cells(0, 1).Text = "SBIN0001234" : ba.Cells(0, 2).Text = "State Bank" : ba.Cells(0, 4).Text = "001101556677"
+                   ba.Cells(1, 1).Text = "HDFC0001234"
+                   Press(f, "btnSave")
+                   SetText(f, "cboReturnType", "Revised")
+                   Assert.Equal({"", ""}, {ba.Cells(0, 1).Text, ba.Cells(1, 1).Text})
+                   ba.Cells(0, 1).Text = "UTIB0001234"
+                   Press(f, "btnSave")
+               End Sub)
+        Assert.Equal("UTIB0001234", CStr(Sql("Select group_concat(IFSCCode) from TDS_ITRScheduleBA where ReturnType='Revised' and AssesseeNo=" & no)))
         Assert.DoesNotContain(Ui.Messages, Function(m) m.StartsWith("Error"))
         CloseForm("frmITR1")
     End Sub
