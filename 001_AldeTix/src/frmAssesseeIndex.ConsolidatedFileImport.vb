@@ -174,7 +174,7 @@ Partial Public Class frmAssesseeIndex
                         txtPAORegNo.Text = Fields(59)
                         txtDDORegNo.Text = Fields(60)
                         txtOtherName.Text = Fields(57)
-                        cboPRState.Text = DecodeState(Fields(53))
+                        cboStateName.Text = DecodeState(Fields(53))
                         txtCITAddress.Text = ""
                         txtCITPincode.Text = ""
                         txtCITCity.Text = ""

@@ -449,7 +449,7 @@ BatchHead:
         txtPAORegNo.Text = ipbuf(59)
         txtDDORegNo.Text = ipbuf(60)
         txtOtherName.Text = ipbuf(57)
-        cboPRState.Text = DecodeState(ipbuf(53))
+        cboStateName.Text = DecodeState(ipbuf(53))
         txtCITAddress.Text = ""
         txtCITPincode.Text = ""
         txtCITCity.Text = ""

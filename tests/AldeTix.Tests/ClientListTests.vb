@@ -85,7 +85,8 @@ Public Class ClientListTests
     End Sub
 
     ' A deductor is added from a return text file: its FH line comes first, and the client is the
-    ' one its BH line names.
+    ' one its BH line names. The responsible person's state (field 39) and the government
+    ' deductor's state (field 53) each go to their own box.
     <Fact>
     Public Sub ADeductorIsAddedFromTheBatchHeaderOfAReturnTextFile()
         Program.Start()
@@ -94,6 +95,7 @@ Public Class ClientListTests
         Dim bh(68) As String
         bh(0) = "2" : bh(1) = "BH" : bh(12) = "PNEC12345C" : bh(14) = filePan : bh(18) = "ASHA RANI DESAI"
         bh(24) = "PUNE" : bh(25) = "19" : bh(26) = "411001" : bh(31) = "Q" : bh(32) = "ASHA DESAI"
+        bh(39) = "19" : bh(53) = "11"
         Dim text = Path.Combine(Path.GetTempPath(), "h5-deductor.txt")
         File.WriteAllLines(text, {"1^FH^NS1^R^01042025^1^D^PNEC12345C^1^AldeTix^^^^^^^^", String.Join("^", bh)})
         Dim kept = Ui.DialogHandler
@@ -119,5 +121,15 @@ Public Class ClientListTests
         End Try
         Assert.Contains("Added Successfully", Ui.Messages)
         Assert.Equal("ASHA RANI DESAI", CStr(Sql("Select Assessee_Name From TDS_AssesseeInfo Where PAN='" & filePan & "'")))
+        Dim states = Ui.Run(Function()
+                                Dim list = DefaultForm("frmAssesseeIndex")
+                                Ctl(Of TextBox)(list, "txtSearch").Text = filePan
+                                Field(Of ToolStripMenuItem)(list, "PANToolStripMenuItem").PerformClick()
+                                Dim lst = Ctl(Of ListView)(list, "lstList")
+                                lst.Items(0).Selected = True
+                                Click(lst)
+                                Return {Field(Of ComboBox)(list, "cboPRState").Text, Field(Of ComboBox)(list, "cboStateName").Text}
+                            End Function)
+        Assert.Equal({"MAHARASHTRA", "GUJARAT"}, states)
     End Sub
 End Class

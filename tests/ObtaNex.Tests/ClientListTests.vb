@@ -127,4 +127,46 @@ Public Class ClientListTests
                             End Function)
         Assert.Equal({"TAN WITH"}, listed)
     End Sub
+
+    ' A deductor added from a return text file's BH line keeps the responsible person's state
+    ' (field 39); the government deductor's state (field 53) goes to its own box.
+    <Fact>
+    Public Sub DeductorFromReturnTextFile_KeepsTheResponsiblePersonsState()
+        Program.Start()
+        Dim pan = "ZQXPS" & (DateTime.Now.Ticks Mod 10000).ToString("0000") & "K"
+        Dim bh(68) As String
+        bh(0) = "2" : bh(1) = "BH" : bh(12) = "PNES12345Q" : bh(14) = pan : bh(18) = "STATE TEST DEDUCTOR"
+        bh(31) = "Q" : bh(32) = "STATE TEST" : bh(39) = "19" : bh(53) = "11"
+        Dim text = Path.Combine(Path.GetTempPath(), "obtanex-deductor.txt")
+        File.WriteAllLines(text, {"1^FH^NS1^R^01042025^1^D^PNES12345Q^1^ObtaNex^^^^^^^^", String.Join("^", bh)})
+        Dim kept = Ui.DialogHandler
+        Ui.DialogHandler = Function(d As Form)
+                               Dim all As New List(Of Control)
+                               Dim walk As Action(Of Control) = Sub(c)
+                                                                    all.Add(c)
+                                                                    For Each k As Control In c.Controls : walk(k) : Next
+                                                                End Sub
+                               walk(d)
+                               Dim name = all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                               Dim open = all.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Open")
+                               If name Is Nothing OrElse open Is Nothing Then Return kept IsNot Nothing AndAlso kept(d)
+                               name.Text = text
+                               open.PerformClick()
+                               Return True
+                           End Function
+        Try
+            Ui.Run(Sub() Click("picAddDeductorFromTextConsolidateFile_Click"))
+        Finally
+            Ui.DialogHandler = kept
+        End Try
+        Dim no = CStr(Sql("Select AssesseeNo from TDS_AssesseeInfo where PAN='" & pan & "'"))
+        Assert.False(String.IsNullOrEmpty(no), "not saved; messages: " & String.Join(" | ", Ui.Messages))
+        Dim states = Ui.Run(Function()
+                                SetText("txtSearch", pan)
+                                Click("PANToolStripMenuItem_Click")
+                                Assert.True(SelectAssessee(no))
+                                Return {Field(Of Control)(List(), "cboPRState").Text, Field(Of Control)(List(), "cboStateName").Text}
+                            End Function)
+        Assert.Equal({"MAHARASHTRA", "GUJARAT"}, states)
+    End Sub
 End Class
