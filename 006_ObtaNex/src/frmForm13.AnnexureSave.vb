@@ -75,7 +75,7 @@ errLabel:
         ' Val of an empty label gives 0, and the rows are then keyed to assessee 0.
         strSQL = "delete From TDS_Form13Annexure1A Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And AY='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
         Dim dtOld As DataTable = Connect.GetTable(Replace(strSQL, "delete From", "Select * From"))
-        Connect.RunSql(strSQL)
+        Dim blnDeleted As Boolean = Connect.RunSql(strSQL)
 
         ' The select runs after the delete, so it returns no rows and only gives dtTable the
         ' column layout for the rows added below.
@@ -100,8 +100,8 @@ errLabel:
                 dtTable.Rows.Add(dr)
             Next
         End With
-        ' This write is a separate call from the delete above, so a failure between the two leaves
-        ' this assessee and year with no rows in the table.
+        ' This write is a separate call from the delete above, so a failure between the two puts
+        ' the rows read before the delete back.
         If Connect.UpdateDataSet(strSQL, dtTable) = False Then Connect.RestoreRows(strSQL, dtOld)
 
 ' Errors are shown in a message box and the method returns normally, so the caller cannot tell
@@ -110,6 +110,7 @@ errLabel:
         Exit Sub
 Err_Renamed:
         MsgBox("Error at frmForm13 : SaveForm13Annexure1A " & vbNewLine & Err.Description, MsgBoxStyle.Information)
+        If blnDeleted Then Connect.RestoreRows(strSQL, dtOld)
         Resume errLabel
     End Sub
 
@@ -168,7 +169,7 @@ Err_Renamed:
         checkForm13IntOnSecuritiesTable()
         strSQL = "delete From TDS_Form13IntOnSecurities Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
         Dim dtOld As DataTable = Connect.GetTable(Replace(strSQL, "delete From", "Select * From"))
-        Connect.RunSql(strSQL)
+        Dim blnDeleted As Boolean = Connect.RunSql(strSQL)
 
         strSQL = "Select * From TDS_Form13IntOnSecurities Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
         dtTable = Connect.GetTable(strSQL)
@@ -196,6 +197,7 @@ errLabel:
         Exit Sub
 Err_Renamed:
         MsgBox("Error at frmForm13 : SaveForm13IntOnSecurities " & vbNewLine & Err.Description, MsgBoxStyle.Information)
+        If blnDeleted Then Connect.RestoreRows(strSQL, dtOld)
         Resume errLabel
     End Sub
 
@@ -253,6 +255,7 @@ Err_Renamed:
         Dim dr As DataRow
         Dim blnIsChanged As Boolean = False
         Dim i As Integer
+        Dim dtOld As DataTable, blnDeleted As Boolean
         ' The visibility of sprTCSScheduleI decides which table is rewritten. Only one of
         ' TDS_Form13AnnexureII and TDS_Form13AnnexureII2 changes per save, and the other keeps
         ' whatever rows it already had.
@@ -261,8 +264,8 @@ Err_Renamed:
             'Annexure II
             checkForm13AnnexureIITable()
             strSQL = "delete From TDS_Form13AnnexureII Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
-            Dim dtOld As DataTable = Connect.GetTable(Replace(strSQL, "delete From", "Select * From"))
-            Connect.RunSql(strSQL)
+            dtOld = Connect.GetTable(Replace(strSQL, "delete From", "Select * From"))
+            blnDeleted = Connect.RunSql(strSQL)
 
             strSQL = "Select * From TDS_Form13AnnexureII Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
             dtTable = Connect.GetTable(strSQL)
@@ -283,8 +286,8 @@ Err_Renamed:
             DataGateway.CheckDatabaseConnection()
             checkForm13AnnexureII2Table()
             strSQL = "delete From TDS_Form13AnnexureII2 Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
-            Dim dtOld As DataTable = Connect.GetTable(Replace(strSQL, "delete From", "Select * From"))
-            Connect.RunSql(strSQL)
+            dtOld = Connect.GetTable(Replace(strSQL, "delete From", "Select * From"))
+            blnDeleted = Connect.RunSql(strSQL)
 
             strSQL = "Select * From TDS_Form13AnnexureII2 Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
             dtTable = Connect.GetTable(strSQL)
@@ -307,6 +310,7 @@ errLabel:
         Exit Sub
 Err_Renamed:
         MsgBox("Error at frmForm13 : SaveForm13AnnexureII " & vbNewLine & Err.Description, MsgBoxStyle.Information)
+        If blnDeleted Then Connect.RestoreRows(strSQL, dtOld)
         Resume errLabel
     End Sub
 
@@ -396,7 +400,7 @@ Err_Renamed:
         checkForm13OtherInterestTable()
         strSQL = "delete From TDS_Form13OtherInterest Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
         Dim dtOld As DataTable = Connect.GetTable(Replace(strSQL, "delete From", "Select * From"))
-        Connect.RunSql(strSQL)
+        Dim blnDeleted As Boolean = Connect.RunSql(strSQL)
 
         strSQL = "Select * From TDS_Form13OtherInterest Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
         dtTable = Connect.GetTable(strSQL)
@@ -424,6 +428,7 @@ errLabel:
         Exit Sub
 Err_Renamed:
         MsgBox("Error at frmForm13 : SaveForm13OtherInterest " & vbNewLine & Err.Description, MsgBoxStyle.Information)
+        If blnDeleted Then Connect.RestoreRows(strSQL, dtOld)
         Resume errLabel
     End Sub
 
@@ -486,7 +491,7 @@ Err_Renamed:
         checkForm13InsuranceCommissionTable()
         strSQL = "delete From TDS_Form13InsuranceCommission Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
         Dim dtOld As DataTable = Connect.GetTable(Replace(strSQL, "delete From", "Select * From"))
-        Connect.RunSql(strSQL)
+        Dim blnDeleted As Boolean = Connect.RunSql(strSQL)
 
         strSQL = "Select * From TDS_Form13InsuranceCommission Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
         dtTable = Connect.GetTable(strSQL)
@@ -507,6 +512,7 @@ errLabel:
         Exit Sub
 Err_Renamed:
         MsgBox("Error at frmForm13 : SaveForm13InsuranceCommission " & vbNewLine & Err.Description, MsgBoxStyle.Information)
+        If blnDeleted Then Connect.RestoreRows(strSQL, dtOld)
         Resume errLabel
     End Sub
 
@@ -557,7 +563,7 @@ Err_Renamed:
         checkForm13DividendsTable()
         strSQL = "delete From TDS_Form13Dividends Where AssesseeNo = " & Val(lblAssesseeNo.Text) & "  And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
         Dim dtOld As DataTable = Connect.GetTable(Replace(strSQL, "delete From", "Select * From"))
-        Connect.RunSql(strSQL)
+        Dim blnDeleted As Boolean = Connect.RunSql(strSQL)
 
         strSQL = "Select * From TDS_Form13Dividends Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
         dtTable = Connect.GetTable(strSQL)
@@ -583,6 +589,7 @@ errLabel:
         Exit Sub
 Err_Renamed:
         MsgBox("Error at frmForm13 : SaveForm13Dividends " & vbNewLine & Err.Description, MsgBoxStyle.Information)
+        If blnDeleted Then Connect.RestoreRows(strSQL, dtOld)
         Resume errLabel
     End Sub
 
@@ -640,7 +647,7 @@ Err_Renamed:
         checkForm13SalaryTable()
         strSQL = "delete From TDS_Form13Salary Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
         Dim dtOld As DataTable = Connect.GetTable(Replace(strSQL, "delete From", "Select * From"))
-        Connect.RunSql(strSQL)
+        Dim blnDeleted As Boolean = Connect.RunSql(strSQL)
 
         strSQL = "Select * From TDS_Form13Salary Where AssesseeNo = " & Val(lblAssesseeNo.Text) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
         dtTable = Connect.GetTable(strSQL)
@@ -666,6 +673,7 @@ errLabel:
         Exit Sub
 Err_Renamed:
         MsgBox("Error at frmForm13 : SaveForm13Salary " & vbNewLine & Err.Description, MsgBoxStyle.Information)
+        If blnDeleted Then Connect.RestoreRows(strSQL, dtOld)
         Resume errLabel
     End Sub
 

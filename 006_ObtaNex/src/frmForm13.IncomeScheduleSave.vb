@@ -25,7 +25,7 @@ Partial Public Class frmForm13
         ' merging with it.
         strSQL = "delete From TDS_Form13Rents Where AssesseeNo = " & lblAssesseeNo.Text & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
         Dim dtOld As DataTable = GetTable(Replace(strSQL, "delete From", "Select * From"))
-        Call RunSql(strSQL)
+        Dim blnDeleted As Boolean = RunSql(strSQL)
 
         ' After the delete this select matches no rows, so the returned table gives only the
         ' column layout and every grid row is added as a new row.
@@ -54,6 +54,7 @@ ExitHandler:
         Exit Sub
 ErrorHandler:
         MsgBox("Error at frmForm13 : SaveForm13Rents " & vbCrLf & Err.Description, MsgBoxStyle.Information)
+        If blnDeleted Then Connect.RestoreRows(strSQL, dtOld)
         Resume ExitHandler
     End Sub
 
@@ -120,7 +121,7 @@ ErrorHandler:
         ' empty select used only for its columns.
         strSQL = "delete From TDS_Form13Contract Where AssesseeNo = " & lblAssesseeNo.Text & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
         Dim dtOld As DataTable = GetTable(Replace(strSQL, "delete From", "Select * From"))
-        Call RunSql(strSQL)
+        Dim blnDeleted As Boolean = RunSql(strSQL)
 
         strSQL = "Select * From TDS_Form13Contract Where AssesseeNo = " & lblAssesseeNo.Text & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
 
@@ -145,6 +146,7 @@ ExitHandler:
         Exit Sub
 ErrorHandler:
         MsgBox("Error at frmForm13 : SaveForm13Contract " & vbCrLf & Err.Description, MsgBoxStyle.Information)
+        If blnDeleted Then Connect.RestoreRows(strSQL, dtOld)
         Resume ExitHandler
     End Sub
 
@@ -212,7 +214,7 @@ ErrorHandler:
         ' columns.
         strSQL = "delete From TDS_Form13IP Where AssesseeNo = " & lblAssesseeNo.Text & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
         Dim dtOld As DataTable = GetTable(Replace(strSQL, "delete From", "Select * From"))
-        Call RunSql(strSQL)
+        Dim blnDeleted As Boolean = RunSql(strSQL)
 
         strSQL = "Select * From TDS_Form13IP Where AssesseeNo = " & lblAssesseeNo.Text & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
 
@@ -231,6 +233,7 @@ ExitHandler:
         Exit Sub
 ErrorHandler:
         MsgBox("Error at frmForm13 : SaveForm13IP " & vbCrLf & Err.Description, MsgBoxStyle.Information)
+        If blnDeleted Then Connect.RestoreRows(strSQL, dtOld)
         Resume ExitHandler
     End Sub
 
@@ -289,7 +292,7 @@ ErrorHandler:
         ' columns.
         strSQL = "delete From TDS_Form13NotInsuranceCommission Where AssesseeNo = " & lblAssesseeNo.Text & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
         Dim dtOld As DataTable = GetTable(Replace(strSQL, "delete From", "Select * From"))
-        Call RunSql(strSQL)
+        Dim blnDeleted As Boolean = RunSql(strSQL)
 
         strSQL = "Select * From TDS_Form13NotInsuranceCommission Where AssesseeNo = " & lblAssesseeNo.Text & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
 
@@ -308,6 +311,7 @@ ExitHandler:
         Exit Sub
 ErrorHandler:
         MsgBox("Error at frmForm13 : SaveForm13NotInsuranceCommission " & vbCrLf & Err.Description, MsgBoxStyle.Information)
+        If blnDeleted Then Connect.RestoreRows(strSQL, dtOld)
         Resume ExitHandler
     End Sub
 
@@ -366,7 +370,7 @@ ErrorHandler:
         ' columns.
         strSQL = "delete From TDS_Form13Fees Where AssesseeNo = " & lblAssesseeNo.Text & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
         Dim dtOld As DataTable = GetTable(Replace(strSQL, "delete From", "Select * From"))
-        Call RunSql(strSQL)
+        Dim blnDeleted As Boolean = RunSql(strSQL)
 
         strSQL = "Select * From TDS_Form13Fees Where AssesseeNo = " & lblAssesseeNo.Text & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
 
@@ -385,6 +389,7 @@ ExitHandler:
         Exit Sub
 ErrorHandler:
         MsgBox("Error at frmForm13 : SaveForm13Fees " & vbCrLf & Err.Description, MsgBoxStyle.Information)
+        If blnDeleted Then Connect.RestoreRows(strSQL, dtOld)
         Resume ExitHandler
     End Sub
 
@@ -404,7 +409,7 @@ ErrorHandler:
         ' columns.
         strSQL = "delete From TDS_Form13LotteryCommission Where AssesseeNo = " & lblAssesseeNo.Text & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
         Dim dtOld As DataTable = GetTable(Replace(strSQL, "delete From", "Select * From"))
-        Call RunSql(strSQL)
+        Dim blnDeleted As Boolean = RunSql(strSQL)
 
         strSQL = "Select * From TDS_Form13LotteryCommission Where AssesseeNo = " & lblAssesseeNo.Text & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
 
@@ -423,6 +428,7 @@ ExitHandler:
         Exit Sub
 ErrorHandler:
         MsgBox("Error at frmForm13 : SaveForm13LotteryCommission " & vbCrLf & Err.Description, MsgBoxStyle.Information)
+        If blnDeleted Then Connect.RestoreRows(strSQL, dtOld)
         Resume ExitHandler
     End Sub
 

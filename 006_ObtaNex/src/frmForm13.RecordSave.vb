@@ -74,7 +74,7 @@ Partial Public Class frmForm13
         ' the string literal.
         str = "delete From TDS_Form13 Where AssesseeNo = " & CStr(Val(lblAssesseeNo.Text)) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
         Dim dtOld As DataTable = GetTable(Replace(str, "delete From", "Select * From"))
-        RunSql(str)
+        Dim blnDeleted As Boolean = RunSql(str)
 
         ' Run after the delete, so this select always returns no rows. It only supplies an empty
         ' table whose columns match TDS_Form13, and the same text is passed to UpdateDataSet with
@@ -149,6 +149,7 @@ L1:
         ' Resume L0 clears the error and leaves the method normally, so the caller carries on with
         ' the next save.
         MsgBox("Error at frmForm13 : SaveForm13 " & vbNewLine & Err.Description, MsgBoxStyle.Information)
+        If blnDeleted Then Connect.RestoreRows(strSql, dtOld)
         Resume L0
     End Sub
     ''' <summary>
@@ -292,7 +293,7 @@ L1:
         ' then rebuilt from the grid.
         str = "delete From TDS_Form13Units Where AssesseeNo = " & CStr(Val(lblAssesseeNo.Text)) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
         Dim dtOld As DataTable = GetTable(Replace(str, "delete From", "Select * From"))
-        RunSql(str)
+        Dim blnDeleted As Boolean = RunSql(str)
 
         strSql = "Select * From TDS_Form13Units Where AssesseeNo = " & CStr(Val(lblAssesseeNo.Text)) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
         rsNew = GetTable(strSql)
@@ -323,6 +324,7 @@ L0:
         Exit Sub
 L1:
         MsgBox("Error at frmForm13 : SaveForm13Units " & vbNewLine & Err.Description, MsgBoxStyle.Information)
+        If blnDeleted Then Connect.RestoreRows(strSql, dtOld)
         Resume L0
     End Sub
     ''' <summary>
@@ -390,7 +392,7 @@ L1:
 
         str = "delete From TDS_Form13SprVDetails Where AssesseeNo = " & CStr(Val(lblAssesseeNo.Text)) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
         Dim dtOld As DataTable = GetTable(Replace(str, "delete From", "Select * From"))
-        RunSql(str)
+        Dim blnDeleted As Boolean = RunSql(str)
 
         strSql = "Select * From TDS_Form13SprVDetails Where AssesseeNo = " & CStr(Val(lblAssesseeNo.Text)) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
         rsNew = GetTable(strSql)
@@ -414,6 +416,7 @@ L0:
         Exit Sub
 L1:
         MsgBox("Error at frmForm13 : SaveForm13SprVDetails " & vbNewLine & Err.Description, MsgBoxStyle.Information)
+        If blnDeleted Then Connect.RestoreRows(strSql, dtOld)
         Resume L0
     End Sub
 
@@ -430,7 +433,7 @@ L1:
 
         str = "delete From TDS_Form13SprVIDetails Where AssesseeNo = " & CStr(Val(lblAssesseeNo.Text)) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
         Dim dtOld As DataTable = GetTable(Replace(str, "delete From", "Select * From"))
-        RunSql(str)
+        Dim blnDeleted As Boolean = RunSql(str)
 
         strSql = "Select * From TDS_Form13SprVIDetails Where AssesseeNo = " & CStr(Val(lblAssesseeNo.Text)) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
         rsNew = GetTable(strSql)
@@ -455,6 +458,7 @@ L0:
         Exit Sub
 L1:
         MsgBox("Error at frmForm13 : SaveForm13SprVIDetails " & vbNewLine & Err.Description, MsgBoxStyle.Information)
+        If blnDeleted Then Connect.RestoreRows(strSql, dtOld)
         Resume L0
     End Sub
 
@@ -471,7 +475,7 @@ L1:
 
         str = "delete From TDS_Form13SprVIIDetails Where AssesseeNo = " & CStr(Val(lblAssesseeNo.Text)) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
         Dim dtOld As DataTable = GetTable(Replace(str, "delete From", "Select * From"))
-        RunSql(str)
+        Dim blnDeleted As Boolean = RunSql(str)
 
         strSql = "Select * From TDS_Form13SprVIIDetails Where AssesseeNo = " & CStr(Val(lblAssesseeNo.Text)) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
         rsNew = GetTable(strSql)
@@ -497,6 +501,7 @@ L0:
         Exit Sub
 L1:
         MsgBox("Error at frmForm13 : SaveForm13SprVIIDetails " & vbNewLine & Err.Description, MsgBoxStyle.Information)
+        If blnDeleted Then Connect.RestoreRows(strSql, dtOld)
         Resume L0
     End Sub
 
@@ -559,7 +564,7 @@ L1:
 
         str = "delete From TDS_Form13SprVIIIDetails Where AssesseeNo = " & CStr(Val(lblAssesseeNo.Text)) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
         Dim dtOld As DataTable = GetTable(Replace(str, "delete From", "Select * From"))
-        RunSql(str)
+        Dim blnDeleted As Boolean = RunSql(str)
 
         strSql = "Select * From TDS_Form13SprVIIIDetails Where AssesseeNo = " & CStr(Val(lblAssesseeNo.Text)) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
         rsNew = GetTable(strSql)
@@ -586,6 +591,7 @@ L0:
         Exit Sub
 L1:
         MsgBox("Error at frmForm13 : SaveForm13SprVIIIDetails " & vbNewLine & Err.Description, MsgBoxStyle.Information)
+        If blnDeleted Then Connect.RestoreRows(strSql, dtOld)
         Resume L0
     End Sub
     ''' <summary>
@@ -652,7 +658,7 @@ L1:
 
         str = "delete From TDS_Form13SprIXDetails Where AssesseeNo = " & CStr(Val(lblAssesseeNo.Text)) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
         Dim dtOld As DataTable = GetTable(Replace(str, "delete From", "Select * From"))
-        RunSql(str)
+        Dim blnDeleted As Boolean = RunSql(str)
 
         strSql = "Select * From TDS_Form13SprIXDetails Where AssesseeNo = " & CStr(Val(lblAssesseeNo.Text)) & " And AY ='" & Replace(cboAssessmentYear.Text, "'", "''") & "'"
         rsNew = GetTable(strSql)
@@ -679,6 +685,7 @@ L0:
         Exit Sub
 L1:
         MsgBox("Error at frmForm13 : SaveForm13SprIXDetails " & vbNewLine & Err.Description, MsgBoxStyle.Information)
+        If blnDeleted Then Connect.RestoreRows(strSql, dtOld)
         Resume L0
     End Sub
 
