@@ -13,6 +13,7 @@ Partial Public Class frmForm130_16
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
         On Error GoTo L2
         Dim strSQL As String
+        Dim dtOld As DataTable, blnDeleted As Boolean
         Dim empPan As String = txtEmployeePAN.Text
         Dim strFormType As String = ""
         ' The mode decides FormType, which is part of every Delete and Select key. If no mode
@@ -59,7 +60,8 @@ Partial Public Class frmForm130_16
         'Header
         strSQL = "Delete From TDS_TRACES_Certificate_FileHeader_16 Where AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & strAYSql & "' And FormType='" & strFormType & "' "
         DataGateway.CheckDatabaseConnection()
-        RunSql(strSQL)
+        dtOld = GetTable(Replace(strSQL, "Delete From", "Select * From"))
+        blnDeleted = RunSql(strSQL)
         Dim rstHead As New DataTable
         ' This runs straight after the matching Delete, so it returns an empty table that gives
         ' the column layout for the new row.
@@ -95,13 +97,15 @@ Partial Public Class frmForm130_16
         rowHead("FormType") = strFormType
         rstHead.Rows.Add(rowHead)
         ' NewRow and Rows.Add only change the in-memory table; this call is what writes the row.
-        UpdateDataSet(strSQL, rstHead)
+        If Not UpdateDataSet(strSQL, rstHead) Then RestoreRows(strSQL, dtOld)
+        blnDeleted = False
 
         '-------------------------------------------------------------------'
         'File Traler
         strSQL = "Delete From TDS_TRACES_Certificate_File_Traler_16 Where AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & strAYSql & "' And FormType='" & strFormType & "'"
         DataGateway.CheckDatabaseConnection()
-        RunSql(strSQL)
+        dtOld = GetTable(Replace(strSQL, "Delete From", "Select * From"))
+        blnDeleted = RunSql(strSQL)
         Dim rstFT As New DataTable
         strSQL = "Select * From TDS_TRACES_Certificate_File_Traler_16 Where AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & strAYSql & "' And FormType='" & strFormType & "'"
         rstFT = GetTable(strSQL)
@@ -117,7 +121,8 @@ Partial Public Class frmForm130_16
         rowFT("Designation") = txtCapacity.Text
         rowFT("CityPlace") = txtPlace.Text
         rstFT.Rows.Add(rowFT)
-        UpdateDataSet(strSQL, rstFT)
+        If Not UpdateDataSet(strSQL, rstFT) Then RestoreRows(strSQL, dtOld)
+        blnDeleted = False
         '---------------------------------------------------------------------------
 
         'Certificate Info
@@ -126,7 +131,8 @@ Partial Public Class frmForm130_16
                  "Where AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & strAYSql & _
                  "' And FormType='" & strFormType & "' And CertificateNo='" & strCertNoSql & "'"
         DataGateway.CheckDatabaseConnection()
-        RunSql(strSQL)
+        dtOld = GetTable(Replace(strSQL, "Delete From", "Select * From"))
+        blnDeleted = RunSql(strSQL)
         Dim rstCI As New DataTable
         strSQL = "Select * From TDS_TRACES_Certificate_Info_16 " & _
                  "Where AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & strAYSql & _
@@ -167,14 +173,16 @@ Partial Public Class frmForm130_16
         rowCI("AmtToWord") = TaxPro_TDS.AmtToWords(Val(txtTotalOfTotalTaxDeducted.Text))
         rowCI("TotalTDSDeducted") = Val(txtTotalOfTotalTaxDeducted.Text)
         rstCI.Rows.Add(rowCI)
-        UpdateDataSet(strSQL, rstCI)
+        If Not UpdateDataSet(strSQL, rstCI) Then RestoreRows(strSQL, dtOld)
+        blnDeleted = False
 
         'Certificate Paywise
         strSQL = "Delete From TDS_TRACES_Form16_Payment_Summary " & _
                  "Where AssesseeNo =" & lblAssesseeNo.Text & _
                  " And AY ='" & strAYSql & _
                  "' And FormType ='" & strFormType & "' And CertificateNo='" & strCertNoSql & "'"
-        RunSql(strSQL)
+        dtOld = GetTable(Replace(strSQL, "Delete From", "Select * From"))
+        blnDeleted = RunSql(strSQL)
         Dim rstCP As New DataTable
         strSQL = "Select * From TDS_TRACES_Form16_Payment_Summary " & _
                  "Where AssesseeNo =" & lblAssesseeNo.Text & _
@@ -242,14 +250,16 @@ Partial Public Class frmForm130_16
             rowCP("FormType") = strFormType
             rstCP.Rows.Add(rowCP)
         End If
-        UpdateDataSet(strSQL, rstCP)
+        If Not UpdateDataSet(strSQL, rstCP) Then RestoreRows(strSQL, dtOld)
+        blnDeleted = False
 
         'AnnexureI BIN Details
         strSQL = "Delete From TDS_TRACES_AnnexureI_BIN_Details_16 " & _
                  "Where AssesseeNo =" & lblAssesseeNo.Text & _
                  " And AY ='" & strAYSql & _
                  "' And FormType ='" & strFormType & "' And CertificateNo='" & strCertNoSql & "'"
-        RunSql(strSQL)
+        dtOld = GetTable(Replace(strSQL, "Delete From", "Select * From"))
+        blnDeleted = RunSql(strSQL)
         Dim rstI24G As New DataTable
         strSQL = "Select * From TDS_TRACES_AnnexureI_BIN_Details_16 " & _
                  "Where AssesseeNo =" & lblAssesseeNo.Text & _
@@ -273,14 +283,16 @@ Partial Public Class frmForm130_16
             rowI("DeducteePAN") = txtEmployeePAN.Text
             rstI24G.Rows.Add(rowI)
         Next
-        UpdateDataSet(strSQL, rstI24G)
+        If Not UpdateDataSet(strSQL, rstI24G) Then RestoreRows(strSQL, dtOld)
+        blnDeleted = False
 
         'AnnexureII 
         strSQL = "Delete From TDS_TRACES_AnnexureII_TDS_Details_16 " & _
                  "Where AssesseeNo =" & lblAssesseeNo.Text & _
                  " And AY ='" & strAYSql & _
                  "' And FormType ='" & strFormType & "' And CertificateNo='" & strCertNoSql & "'"
-        RunSql(strSQL)
+        dtOld = GetTable(Replace(strSQL, "Delete From", "Select * From"))
+        blnDeleted = RunSql(strSQL)
         Dim rstII As New DataTable
         strSQL = "Select * From TDS_TRACES_AnnexureII_TDS_Details_16 " & _
                  "Where AssesseeNo =" & lblAssesseeNo.Text & _
@@ -304,14 +316,16 @@ Partial Public Class frmForm130_16
             rowII("DeducteePAN") = txtEmployeePAN.Text
             rstII.Rows.Add(rowII)
         Next
-        UpdateDataSet(strSQL, rstII)
+        If Not UpdateDataSet(strSQL, rstII) Then RestoreRows(strSQL, dtOld)
+        blnDeleted = False
 
         'PartB
         strSQL = "Delete From TDS_TRACES_Form_16New_PartB " & _
                  "Where AssesseeNo =" & lblAssesseeNo.Text & _
                  " And AY ='" & strAYSql & _
                  "' And FormType ='" & strFormType & "' And CertificateNo='" & strCertNoSql & "'"
-        RunSql(strSQL)
+        dtOld = GetTable(Replace(strSQL, "Delete From", "Select * From"))
+        blnDeleted = RunSql(strSQL)
         Dim rstPB As New DataTable
         strSQL = "Select * From TDS_TRACES_Form_16New_PartB " & _
                  "Where AssesseeNo =" & lblAssesseeNo.Text & _
@@ -396,7 +410,8 @@ Partial Public Class frmForm130_16
         ' which are reformatted.
         rowPB("FormDate") = mskDate.Text
         rstPB.Rows.Add(rowPB)
-        UpdateDataSet(strSQL, rstPB)
+        If Not UpdateDataSet(strSQL, rstPB) Then RestoreRows(strSQL, dtOld)
+        blnDeleted = False
 
         'Sec 10
         strSQL = "Delete From TDS_TRACES_Form16New_OtherDeduction10_Details" & _
@@ -404,7 +419,8 @@ Partial Public Class frmForm130_16
         strSQL = strSQL & lblAssesseeNo.Text & " And AY ='" & strAYSql & "' " & _
                  " And FormType ='" & strFormType & "' And CertificateNo='" & strCertNoSql & "'"
         DataGateway.CheckDatabaseConnection()
-        RunSql(strSQL)
+        dtOld = GetTable(Replace(strSQL, "Delete From", "Select * From"))
+        blnDeleted = RunSql(strSQL)
         strSQL = "Select * From TDS_TRACES_Form16New_OtherDeduction10_Details" & _
                 " Where  AssesseeNo ="
         strSQL = strSQL & lblAssesseeNo.Text & " And AY ='" & strAYSql & "' " & _
@@ -429,7 +445,8 @@ Partial Public Class frmForm130_16
             rowNOD("Amount") = Val(sprSection10_Sheet1.Cells(i, 3).Value)
             rstNOD.Rows.Add(rowNOD)
         Next
-        UpdateDataSet(strSQL, rstNOD)
+        If Not UpdateDataSet(strSQL, rstNOD) Then RestoreRows(strSQL, dtOld)
+        blnDeleted = False
 
         'ChapVIA
         strSQL = "Delete From TDS_TRACES_Form16New_ChapVIA_Details" & _
@@ -437,7 +454,8 @@ Partial Public Class frmForm130_16
         strSQL = strSQL & lblAssesseeNo.Text & " And AY ='" & strAYSql & "' " & _
                  " And FormType ='" & strFormType & "' And CertificateNo='" & strCertNoSql & "'"
         DataGateway.CheckDatabaseConnection()
-        RunSql(strSQL)
+        dtOld = GetTable(Replace(strSQL, "Delete From", "Select * From"))
+        blnDeleted = RunSql(strSQL)
         strSQL = "Select * From TDS_TRACES_Form16New_ChapVIA_Details" & _
                 " Where  AssesseeNo ="
         strSQL = strSQL & lblAssesseeNo.Text & " And AY ='" & strAYSql & "' " & _
@@ -463,7 +481,8 @@ Partial Public Class frmForm130_16
                 rstAg.Rows.Add(rowAg)
             End If
         Next
-        UpdateDataSet(strSQL, rstAg)
+        If Not UpdateDataSet(strSQL, rstAg) Then RestoreRows(strSQL, dtOld)
+        blnDeleted = False
 
         ' The list is reloaded only on Yes, after every table has been written. No just leaves.
         If MsgBox("Do you want to Reload the List", MsgBoxStyle.YesNo + MsgBoxStyle.Question) = vbYes Then
@@ -475,10 +494,11 @@ Partial Public Class frmForm130_16
 L0:
         Exit Sub
 
-' Nothing in this method rolls back. If a step fails after its Delete has run, that table has lost
-' its earlier rows, and the tables after it keep their old ones.
+' If a step fails after its Delete has run, that table gets back the rows read before the Delete;
+' the tables before it keep their new rows and the tables after it their old ones.
 L2:
         MsgBox("Error at frmForm130_16 : btnSave_Click " & vbCrLf & Err.Description, MsgBoxStyle.Information)
+        If blnDeleted Then RestoreRows(strSQL, dtOld)
         ' Resume, not GoTo, clears the pending error before leaving.
         Resume L0
     End Sub

@@ -12,6 +12,7 @@ Partial Public Class frmForm16
         On Error GoTo L2
         Dim EmpPAN As String = txtEmployeePAN.Text
         Dim SQL As String
+        Dim dtOld As DataTable, blnDeleted As Boolean
         Dim FORMTYPE As String = ""
 
         If radManual.Checked = True Then
@@ -47,7 +48,8 @@ Partial Public Class frmForm16
 
         SQL = "Delete From TDS_TRACES_Certificate_FileHeader_16 Where AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & AYKey & "' And FormType='" & FORMTYPE & "' "
         CheckDatabaseConnection()
-        RunSql(SQL)
+        dtOld = GetTable(Replace(SQL, "Delete From", "Select * From"))
+        blnDeleted = RunSql(SQL)
 
         Dim dtFH As New DataTable
         SQL = "Select * From TDS_TRACES_Certificate_FileHeader_16 Where AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & AYKey & "' And FormType='" & FORMTYPE & "'"
@@ -82,11 +84,13 @@ Partial Public Class frmForm16
         drFH("LastUudatedOn") = ""
         drFH("FormType") = FORMTYPE
         dtFH.Rows.Add(drFH)
-        UpdateDataSet(SQL, dtFH)
+        If Not UpdateDataSet(SQL, dtFH) Then RestoreRows(SQL, dtOld)
+        blnDeleted = False
 
         SQL = "Delete From TDS_TRACES_Certificate_File_Traler_16 Where AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & AYKey & "' And FormType='" & FORMTYPE & "'"
         CheckDatabaseConnection()
-        RunSql(SQL)
+        dtOld = GetTable(Replace(SQL, "Delete From", "Select * From"))
+        blnDeleted = RunSql(SQL)
         Dim dtFT As New DataTable
         SQL = "Select * From TDS_TRACES_Certificate_File_Traler_16 Where AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & AYKey & "' And FormType='" & FORMTYPE & "'"
         dtFT = GetTable(SQL)
@@ -101,12 +105,14 @@ Partial Public Class frmForm16
         drFT("Designation") = txtCapacity.Text
         drFT("CityPlace") = txtPlace.Text
         dtFT.Rows.Add(drFT)
-        UpdateDataSet(SQL, dtFT)
+        If Not UpdateDataSet(SQL, dtFT) Then RestoreRows(SQL, dtOld)
+        blnDeleted = False
 
 
         SQL = "Delete From TDS_TRACES_Certificate_Info_16 Where AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & AYKey & "' And FormType='" & FORMTYPE & "' And CertificateNo='" & CertNoKey & "'"
         CheckDatabaseConnection()
-        RunSql(SQL)
+        dtOld = GetTable(Replace(SQL, "Delete From", "Select * From"))
+        blnDeleted = RunSql(SQL)
         Dim dtCI As New DataTable
         SQL = "Select * From TDS_TRACES_Certificate_Info_16 Where AssesseeNo=" & lblAssesseeNo.Text & " And AY='" & AYKey & "' And FormType='" & FORMTYPE & "' And CertificateNo='" & CertNoKey & "'"
         dtCI = GetTable(SQL)
@@ -132,14 +138,16 @@ Partial Public Class frmForm16
         drCI("AmtToWord") = AmtToWords(Val(txtTotalOfTotalTaxDeducted.Text))
         drCI("TotalTDSDeducted") = Val(txtTotalOfTotalTaxDeducted.Text)
         dtCI.Rows.Add(drCI)
-        UpdateDataSet(SQL, dtCI)
+        If Not UpdateDataSet(SQL, dtCI) Then RestoreRows(SQL, dtOld)
+        blnDeleted = False
 
         'Save the Summary Table
         SQL = "Delete From TDS_TRACES_Form16_Payment_Summary Where AssesseeNo =" & lblAssesseeNo.Text & _
                             " And AY ='" & AYKey & _
                             "' And FormType ='" & FORMTYPE & _
                             "' And CertificateNo='" & CertNoKey & "'"
-        RunSql(SQL)
+        dtOld = GetTable(Replace(SQL, "Delete From", "Select * From"))
+        blnDeleted = RunSql(SQL)
 
         Dim dtSummary As New DataTable
         SQL = "Select * From TDS_TRACES_Form16_Payment_Summary Where AssesseeNo =" & lblAssesseeNo.Text & _
@@ -209,14 +217,16 @@ Partial Public Class frmForm16
             dtSummary.Rows.Add(drSummary)
         End If
 
-        UpdateDataSet(SQL, dtSummary)
+        If Not UpdateDataSet(SQL, dtSummary) Then RestoreRows(SQL, dtOld)
+        blnDeleted = False
 
         'Annexure I
         SQL = "Delete From TDS_TRACES_AnnexureI_BIN_Details_16 Where AssesseeNo =" & lblAssesseeNo.Text & _
                         " And AY ='" & AYKey & _
                         "' And FormType ='" & FORMTYPE & _
                         "' And CertificateNo='" & CertNoKey & "'"
-        RunSql(SQL)
+        dtOld = GetTable(Replace(SQL, "Delete From", "Select * From"))
+        blnDeleted = RunSql(SQL)
 
         Dim dtAnnexureI As New DataTable
         SQL = "Select * From TDS_TRACES_AnnexureI_BIN_Details_16 Where AssesseeNo =" & lblAssesseeNo.Text & _
@@ -241,14 +251,16 @@ Partial Public Class frmForm16
             drAnnexureI("DeducteePAN") = txtEmployeePAN.Text
             dtAnnexureI.Rows.Add(drAnnexureI)
         Next
-        UpdateDataSet(SQL, dtAnnexureI)
+        If Not UpdateDataSet(SQL, dtAnnexureI) Then RestoreRows(SQL, dtOld)
+        blnDeleted = False
 
         'Annexure II
         SQL = "Delete From TDS_TRACES_AnnexureII_TDS_Details_16 Where AssesseeNo =" & lblAssesseeNo.Text & _
                                     " And AY ='" & AYKey & _
                                     "' And FormType ='" & FORMTYPE & _
                                     "' And CertificateNo='" & CertNoKey & "'"
-        RunSql(SQL)
+        dtOld = GetTable(Replace(SQL, "Delete From", "Select * From"))
+        blnDeleted = RunSql(SQL)
 
         Dim dtAnnexureII As New DataTable
         SQL = "Select * From TDS_TRACES_AnnexureII_TDS_Details_16 Where AssesseeNo =" & lblAssesseeNo.Text & _
@@ -272,14 +284,16 @@ Partial Public Class frmForm16
             drAnnexureII("DeducteePAN") = txtEmployeePAN.Text
             dtAnnexureII.Rows.Add(drAnnexureII)
         Next
-        UpdateDataSet(SQL, dtAnnexureII)
+        If Not UpdateDataSet(SQL, dtAnnexureII) Then RestoreRows(SQL, dtOld)
+        blnDeleted = False
 
         'Form16 PARTB
         SQL = "Delete From TDS_TRACES_Form_16_PartB Where AssesseeNo =" & lblAssesseeNo.Text & _
                                 " And AY ='" & AYKey & _
                                 "' And FormType ='" & FORMTYPE & _
                                 "' And CertificateNo='" & CertNoKey & "'"
-        RunSql(SQL)
+        dtOld = GetTable(Replace(SQL, "Delete From", "Select * From"))
+        blnDeleted = RunSql(SQL)
         Dim drForm16 As DataRow
         Dim dtForm16 As New DataTable
         SQL = "Select * From TDS_TRACES_Form_16_PartB Where AssesseeNo =" & lblAssesseeNo.Text & _
@@ -331,14 +345,16 @@ Partial Public Class frmForm16
         drForm16("FormPlace") = txtPlace.Text
         drForm16("FormDate") = mskDate.Text
         dtForm16.Rows.Add(drForm16)
-        UpdateDataSet(SQL, dtForm16)
+        If Not UpdateDataSet(SQL, dtForm16) Then RestoreRows(SQL, dtOld)
+        blnDeleted = False
 
         'Deduction 10
         SQL = "Delete From TDS_TRACES_Form16_Deduction10_Details Where  AssesseeNo =" & lblAssesseeNo.Text & _
                 " And AY ='" & AYKey & _
                 "'  And FormType ='" & FORMTYPE & "' And CertificateNo='" & CertNoKey & "'"
         CheckDatabaseConnection()
-        RunSql(SQL)
+        dtOld = GetTable(Replace(SQL, "Delete From", "Select * From"))
+        blnDeleted = RunSql(SQL)
         SQL = "Select * From TDS_TRACES_Form16_Deduction10_Details Where  AssesseeNo =" & lblAssesseeNo.Text & _
                 " And AY ='" & AYKey & _
                 "'  And FormType ='" & FORMTYPE & "' And CertificateNo='" & CertNoKey & "'"
@@ -361,14 +377,16 @@ Partial Public Class frmForm16
                 dtDeduction10.Rows.Add(drDeduction10)
             End If
         Next
-        UpdateDataSet(SQL, dtDeduction10)
+        If Not UpdateDataSet(SQL, dtDeduction10) Then RestoreRows(SQL, dtOld)
+        blnDeleted = False
 
         'Other Income
         SQL = "Delete From TDS_TRACES_Form16_Other_Income_Details Where  AssesseeNo =" & lblAssesseeNo.Text & _
                " And AY ='" & AYKey & _
                "'  And FormType ='" & FORMTYPE & "' And CertificateNo='" & CertNoKey & "'"
         CheckDatabaseConnection()
-        RunSql(SQL)
+        dtOld = GetTable(Replace(SQL, "Delete From", "Select * From"))
+        blnDeleted = RunSql(SQL)
         SQL = "Select * From TDS_TRACES_Form16_Other_Income_Details Where  AssesseeNo =" & lblAssesseeNo.Text & _
                 " And AY ='" & AYKey & _
                 "'  And FormType ='" & FORMTYPE & "' And CertificateNo='" & CertNoKey & "'"
@@ -391,14 +409,16 @@ Partial Public Class frmForm16
                 dtOtherIncome.Rows.Add(drOtherIncome)
             End If
         Next
-        UpdateDataSet(SQL, dtOtherIncome)
+        If Not UpdateDataSet(SQL, dtOtherIncome) Then RestoreRows(SQL, dtOld)
+        blnDeleted = False
 
         'Investment
         SQL = "Delete From TDS_TRACES_Form16_Investment_Details Where  AssesseeNo =" & lblAssesseeNo.Text & _
                                              " And AY ='" & AYKey & _
                                              "'  And FormType ='" & FORMTYPE & "' And CertificateNo='" & CertNoKey & "'"
         CheckDatabaseConnection()
-        RunSql(SQL)
+        dtOld = GetTable(Replace(SQL, "Delete From", "Select * From"))
+        blnDeleted = RunSql(SQL)
 
         SQL = "Select * From TDS_TRACES_Form16_Investment_Details Where  AssesseeNo =" & lblAssesseeNo.Text & _
                " And AY ='" & AYKey & _
@@ -421,14 +441,16 @@ Partial Public Class frmForm16
                 dtInvestment.Rows.Add(drInvestment)
             End If
         Next
-        UpdateDataSet(SQL, dtInvestment)
+        If Not UpdateDataSet(SQL, dtInvestment) Then RestoreRows(SQL, dtOld)
+        blnDeleted = False
 
         'ChapVIA
         SQL = "Delete From TDS_TRACES_Form16_ChapVIA_Details Where  AssesseeNo =" & lblAssesseeNo.Text & _
                               " And AY ='" & AYKey & _
                               "'  And FormType ='" & FORMTYPE & "' And CertificateNo='" & CertNoKey & "'"
         CheckDatabaseConnection()
-        RunSql(SQL)
+        dtOld = GetTable(Replace(SQL, "Delete From", "Select * From"))
+        blnDeleted = RunSql(SQL)
 
         Dim SQLDeduction As String
         SQLDeduction = "Select * From TDS_TRACES_Form16_ChapVIA_Details Where  AssesseeNo =" & lblAssesseeNo.Text & _
@@ -456,7 +478,8 @@ Partial Public Class frmForm16
                 dtDeduction.Rows.Add(drDeduction)
             End If
         Next
-        UpdateDataSet(SQLDeduction, dtDeduction)
+        If Not UpdateDataSet(SQLDeduction, dtDeduction) Then RestoreRows(SQLDeduction, dtOld)
+        blnDeleted = False
 
         If MsgBox("Do you want to Reload the List", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then LoadSavedList()
 
@@ -465,6 +488,7 @@ L0:
 
 L2:
         MsgBox("Error at frmForm16 : btnSave_Click " & vbNewLine & Err.Description, MsgBoxStyle.Information)
+        If blnDeleted Then RestoreRows(Replace(SQL, "Delete From", "Select * From"), dtOld)
         Resume L0
     End Sub
 End Class

@@ -5,8 +5,8 @@ Partial Public Class frmForm16TRACES
     ''' Saves the certificate shown on the form by delete-then-insert across five tables: Part B,
     ''' section 10 details, other income, investments and Chapter VI-A. All five are keyed on
     ''' assessee, the four-character AY, PAN and certificate number, so saving twice replaces rather
-    ''' than duplicates. No transaction wraps the steps, so if one fails, the deletes and inserts
-    ''' already run stay in the database.
+    ''' than duplicates. No transaction wraps the steps: if one fails, the table being rewritten
+    ''' gets back the rows read before its delete, and the tables already written keep the new rows.
     ''' </summary>
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
 
@@ -19,6 +19,8 @@ Partial Public Class frmForm16TRACES
         Dim DR As DataRow
         Dim strAY As String
         Dim strPAN As String
+        Dim dtOld As DataTable
+        Dim blnDeleted As Boolean
 
         strPAN = txtEmployeePAN.Text
 
@@ -27,7 +29,8 @@ Partial Public Class frmForm16TRACES
         SQL = "Delete From TDS_TRACES_Form_16_PartB " &
               "Where AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & Replace(Strings.Left(txtAY.Text, 4), "'", "''") & "' And EmployeePAN ='" & Replace(strPAN, "'", "''") & "' And CertificateNo='" & Replace(txtCertificateNo.Text, "'", "''") & "'"
 
-        Connect.RunSql(SQL)
+        dtOld = Connect.GetTable(Replace(SQL, "Delete From", "Select * From"))
+        blnDeleted = Connect.RunSql(SQL)
 
         dt = New DataTable
 
@@ -85,7 +88,8 @@ Partial Public Class frmForm16TRACES
         DR("FormDate") = mskDate.Text
 
         dt.Rows.Add(DR)
-        Connect.UpdateDataSet(SQL, dt)
+        If Not Connect.UpdateDataSet(SQL, dt) Then Connect.RestoreRows(SQL, dtOld)
+        blnDeleted = False
 
         strAY = Strings.Left(txtAY.Text, 4)
 
@@ -95,7 +99,8 @@ Partial Public Class frmForm16TRACES
 
         ' The connection is checked before each delete in this method.
         Call DataGateway.CheckDatabaseConnection()
-        Call Connect.RunSql(SQL)
+        dtOld = Connect.GetTable(Replace(SQL, "Delete From", "Select * From"))
+        blnDeleted = Connect.RunSql(SQL)
 
         SQL = "Select * From TDS_TRACES_Form16_Deduction10_Details " &
               "Where  AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & Replace(strAY, "'", "''") & "' And FormType ='16' " &
@@ -119,14 +124,16 @@ Partial Public Class frmForm16TRACES
             DR("Amount") = Val(sprSection10_Sheet1.Cells(i, 1).Value)
             dtSec10.Rows.Add(DR)
         Next
-        Connect.UpdateDataSet(SQL, dtSec10)
+        If Not Connect.UpdateDataSet(SQL, dtSec10) Then Connect.RestoreRows(SQL, dtOld)
+        blnDeleted = False
 
         SQL = "Delete From TDS_TRACES_Form16_Other_Income_Details " &
               "Where  AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & Replace(strAY, "'", "''") & "' And  FormType='16' " &
               " And DeducteePAN ='" & Replace(strPAN, "'", "''") & "' And CertificateNo='" & Replace(txtCertificateNo.Text, "'", "''") & "'"
 
         Call DataGateway.CheckDatabaseConnection()
-        Call Connect.RunSql(SQL)
+        dtOld = Connect.GetTable(Replace(SQL, "Delete From", "Select * From"))
+        blnDeleted = Connect.RunSql(SQL)
 
         SQL = "Select * From TDS_TRACES_Form16_Other_Income_Details " &
               "Where  AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & Replace(strAY, "'", "''") & "' And  FormType='16' " &
@@ -147,14 +154,16 @@ Partial Public Class frmForm16TRACES
             DR("Amount") = Val(sprOtherIncome_Sheet1.Cells(i, 1).Value)
             dtOtherIncome.Rows.Add(DR)
         Next
-        Connect.UpdateDataSet(SQL, dtOtherIncome)
+        If Not Connect.UpdateDataSet(SQL, dtOtherIncome) Then Connect.RestoreRows(SQL, dtOld)
+        blnDeleted = False
 
         SQL = "Delete From TDS_TRACES_Form16_Investment_Details " &
               "Where  AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & Replace(strAY, "'", "''") & "' And  FormType='16' " &
               " And DeducteePAN ='" & Replace(strPAN, "'", "''") & "' And CertificateNo='" & Replace(txtCertificateNo.Text, "'", "''") & "'"
 
         Call DataGateway.CheckDatabaseConnection()
-        Call Connect.RunSql(SQL)
+        dtOld = Connect.GetTable(Replace(SQL, "Delete From", "Select * From"))
+        blnDeleted = Connect.RunSql(SQL)
 
         SQL = "Select * From TDS_TRACES_Form16_Investment_Details " &
               "Where  AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & Replace(strAY, "'", "''") & "'And  FormType='16' " &
@@ -179,14 +188,16 @@ Partial Public Class frmForm16TRACES
             dtSection80.Rows.Add(DR)
         Next
 
-        Connect.UpdateDataSet(SQL, dtSection80)
+        If Not Connect.UpdateDataSet(SQL, dtSection80) Then Connect.RestoreRows(SQL, dtOld)
+        blnDeleted = False
 
         SQL = "Delete From TDS_TRACES_Form16_ChapVIA_Details " &
              "Where  AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & Replace(strAY, "'", "''") & "' And  FormType='16' " &
              " And DeducteePAN ='" & Replace(strPAN, "'", "''") & "' And CertificateNo='" & Replace(txtCertificateNo.Text, "'", "''") & "'"
 
         Call DataGateway.CheckDatabaseConnection()
-        Call Connect.RunSql(SQL)
+        dtOld = Connect.GetTable(Replace(SQL, "Delete From", "Select * From"))
+        blnDeleted = Connect.RunSql(SQL)
 
         SQL = "Select * From TDS_TRACES_Form16_ChapVIA_Details " &
               "Where  AssesseeNo =" & lblAssesseeNo.Text & " And AY ='" & Replace(strAY, "'", "''") & "' And  FormType='16' " &
@@ -212,12 +223,13 @@ Partial Public Class frmForm16TRACES
             DR("DeductibleAmt") = Val(sprDeduction_Sheet1.Cells(i, 4).Value)
             dtChapVIA.Rows.Add(DR)
         Next
-        Connect.UpdateDataSet(SQL, dtChapVIA)
+        If Not Connect.UpdateDataSet(SQL, dtChapVIA) Then Connect.RestoreRows(SQL, dtOld)
 
 L0:
         Exit Sub
 L1:
         MsgBox("Error at frmForm16Traces : btnSave_Click " & vbCrLf & Err.Description, vbInformation + vbOKOnly)
+        If blnDeleted Then Connect.RestoreRows(SQL, dtOld)
         Resume L0
     End Sub
 

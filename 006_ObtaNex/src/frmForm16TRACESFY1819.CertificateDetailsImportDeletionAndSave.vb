@@ -260,9 +260,11 @@ LineError:
         On Error GoTo LineError
 
         Dim strEmployeePAN As String = txtEmployeePAN.Text
+        Dim dtOld As DataTable, blnDeleted As Boolean
         ' This delete matches on employee PAN and certificate number, not on form type.
         Dim strSql As String = "Delete From TDS_TRACES_Form_16New_PartB Where AssesseeNo =" & Val(lblAssesseeNo.Text) & " And AY ='" & EscapeSqlValue(VB.Left(txtAY.Text, 4)) & "' And EmployeePAN ='" & EscapeSqlValue(strEmployeePAN) & "' And CertificateNo='" & EscapeSqlValue(txtCertificateNo.Text) & "'"
-        RunSql(strSql)
+        dtOld = GetTable(Replace(strSql, "Delete From", "Select * From"))
+        blnDeleted = RunSql(strSql)
 
         Dim dtPartBObjects As New DataTable
         ' The select runs after the delete. It supplies the table layout and any rows still
@@ -344,13 +346,15 @@ LineError:
         ' The date is stored as the masked box's text, exactly as shown.
         drPartBObjects("FormDate") = mskDate.Text
         dtPartBObjects.Rows.Add(drPartBObjects)
-        UpdateDataSet(strSql, dtPartBObjects)
+        If Not UpdateDataSet(strSql, dtPartBObjects) Then RestoreRows(strSql, dtOld)
+        blnDeleted = False
 
         ' The Section 10 detail rows for the certificate are all cleared before the grid is
         ' written back.
         strSql = "Delete From TDS_TRACES_Form16New_OtherDeduction10_Details Where  AssesseeNo =" & Val(lblAssesseeNo.Text) & " And AY ='" & EscapeSqlValue(VB.Left(txtAY.Text, 4)) & "' And FormType ='" & EscapeSqlValue(strFormType) & "' And CertificateNo='" & EscapeSqlValue(txtCertificateNo.Text) & "'"
         DataGateway.CheckDatabaseConnection()
-        RunSql(strSql)
+        dtOld = GetTable(Replace(strSql, "Delete From", "Select * From"))
+        blnDeleted = RunSql(strSql)
 
         strSql = "Select * From TDS_TRACES_Form16New_OtherDeduction10_Details Where  AssesseeNo =" & Val(lblAssesseeNo.Text) & " And AY ='" & EscapeSqlValue(VB.Left(txtAY.Text, 4)) & "'  And FormType ='" & EscapeSqlValue(strFormType) & "' And CertificateNo='" & EscapeSqlValue(txtCertificateNo.Text) & "'"
         Dim dtOtherUnderSec10 As New DataTable
@@ -374,11 +378,13 @@ LineError:
                 dtOtherUnderSec10.Rows.Add(drOtherUnderSec10)
             End If
         Next
-        UpdateDataSet(strSql, dtOtherUnderSec10)
+        If Not UpdateDataSet(strSql, dtOtherUnderSec10) Then RestoreRows(strSql, dtOld)
+        blnDeleted = False
 
         strSql = "Delete From TDS_TRACES_Form16New_ChapVIA_Details Where  AssesseeNo =" & Val(lblAssesseeNo.Text) & " And AY ='" & EscapeSqlValue(VB.Left(txtAY.Text, 4)) & "'  And FormType ='" & EscapeSqlValue(strFormType) & "' And CertificateNo='" & EscapeSqlValue(txtCertificateNo.Text) & "'"
         DataGateway.CheckDatabaseConnection()
-        RunSql(strSql)
+        dtOld = GetTable(Replace(strSql, "Delete From", "Select * From"))
+        blnDeleted = RunSql(strSql)
 
         strSql = "Select * From TDS_TRACES_Form16New_ChapVIA_Details Where  AssesseeNo =" & Val(lblAssesseeNo.Text) & " And AY ='" & EscapeSqlValue(VB.Left(txtAY.Text, 4)) & "'  And FormType ='" & EscapeSqlValue(strFormType) & "' And CertificateNo='" & EscapeSqlValue(txtCertificateNo.Text) & "'"
         Dim dtChapVIADeductionSection As New DataTable
@@ -402,7 +408,7 @@ LineError:
                 dtChapVIADeductionSection.Rows.Add(drChapVIADeductionSection)
             End If
         Next
-        UpdateDataSet(strSql, dtChapVIADeductionSection)
+        If Not UpdateDataSet(strSql, dtChapVIADeductionSection) Then RestoreRows(strSql, dtOld)
 
 
         MsgBox("Data Saved Successfully")
@@ -410,6 +416,7 @@ LineExit:
         Exit Sub
 LineError:
         MsgBox("Error at frmForm16TRACESFY1819 : btnSave_Click " & vbCrLf & Err.Description, MsgBoxStyle.Information)
+        If blnDeleted Then RestoreRows(strSql, dtOld)
         Resume LineExit
     End Sub
 
