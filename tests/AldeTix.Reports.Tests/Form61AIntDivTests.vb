@@ -49,15 +49,7 @@ Public Class Form61AIntDivTests
         Try
             Dim f = Dividends()
             ' The file is picked in the open dialog; the questions (import? replace?) get Yes.
-            Ui.DialogHandler = Function(d As Form)
-                                   Dim all = d.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control)())).ToList()
-                                   Dim name = all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
-                                   Dim open = all.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Open")
-                                   If name Is Nothing OrElse open Is Nothing Then Return before(d)
-                                   name.Text = picked
-                                   open.PerformClick()
-                                   Return True
-                               End Function
+            Ui.DialogHandler = Function(d As Form) AnswerFileDialog(d, picked, "Open") OrElse before(d)
             ' The saved row is imported first, replacing any earlier ones; then the failing file.
             Ui.Run(Sub() Ctl(Of Button)(f, "btnImportTabDelimitedFile").PerformClick())
             picked = text

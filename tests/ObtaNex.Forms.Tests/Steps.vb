@@ -88,19 +88,6 @@ Public Module Steps
         Dim objs = rpt.ReportDefinition.ReportObjects
         Return CStr(objs(name).Text)
     End Function
-    ''' <summary>Answers the next file dialog (Mono's CommonDialog.DialogForm) with this path.</summary>
-    Public Sub AnswerFileDialog(file As String)
-        Dim others = Ui.DialogHandler
-        Ui.DialogHandler = Function(f As Form)
-                               If f.GetType().Name <> "DialogForm" Then Return others(f)
-                               Dim owner = f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
-                               Dim fd = GetType(FileDialog)
-                               CType(fd.GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(owner), ComboBox).Text = file
-                               CType(fd.GetField("openSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(owner), Button).PerformClick()
-                               Ui.DialogHandler = others
-                               Return True
-                           End Function
-    End Sub
 
     ''' <summary>
     ''' Answers the sheet-print dialogs while it is set: the print settings are taken with OK and

@@ -115,22 +115,6 @@ Public Module Returns
         Return Ui.Run(Function() Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.GetType().Name = typeName))
     End Function
 
-    ''' <summary>Answers Mono's open or save file dialog with the given file name (its button: Open or Save).</summary>
-    Public Function AnswerFileDialog(d As Form, fileName As String, button As String) As Boolean
-        Dim all = New List(Of Control)
-        Dim walk As Action(Of Control) = Sub(c)
-                                             all.Add(c)
-                                             For Each k As Control In c.Controls : walk(k) : Next
-                                         End Sub
-        walk(d)
-        Dim name = all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
-        Dim ok = all.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = button)
-        If name Is Nothing OrElse ok Is Nothing Then Return False
-        name.Text = fileName
-        ok.PerformClick()
-        Return True
-    End Function
-
     ' The TRACES text file as unzipped from the download: header (deductor, AY), trailer
     ' (signatory), one certificate line per payment (employee, amounts, receipt, challan,
     ' certificate number, quarter), or the payment line given. Returns its path.

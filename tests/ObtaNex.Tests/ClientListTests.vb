@@ -140,20 +140,7 @@ Public Class ClientListTests
         Dim text = Path.Combine(Path.GetTempPath(), "obtanex-deductor.txt")
         File.WriteAllLines(text, {"1^FH^NS1^R^01042025^1^D^PNES12345Q^1^ObtaNex^^^^^^^^", String.Join("^", bh)})
         Dim kept = Ui.DialogHandler
-        Ui.DialogHandler = Function(d As Form)
-                               Dim all As New List(Of Control)
-                               Dim walk As Action(Of Control) = Sub(c)
-                                                                    all.Add(c)
-                                                                    For Each k As Control In c.Controls : walk(k) : Next
-                                                                End Sub
-                               walk(d)
-                               Dim name = all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
-                               Dim open = all.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Open")
-                               If name Is Nothing OrElse open Is Nothing Then Return kept IsNot Nothing AndAlso kept(d)
-                               name.Text = text
-                               open.PerformClick()
-                               Return True
-                           End Function
+        Ui.DialogHandler = Function(d As Form) AnswerFileDialog(d, text, "Open") OrElse (kept IsNot Nothing AndAlso kept(d))
         Try
             Ui.Run(Sub() Click("picAddDeductorFromTextConsolidateFile_Click"))
         Finally

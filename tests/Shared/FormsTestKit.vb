@@ -74,6 +74,36 @@ Public Module Ui
             End Sub)
     End Sub
 
+    ''' <summary>Answers the next file dialog (Mono's CommonDialog.DialogForm) with this path.</summary>
+    Public Sub AnswerFileDialog(file As String)
+        Dim others = Ui.DialogHandler
+        Ui.DialogHandler = Function(f As Form)
+                               If f.GetType().Name <> "DialogForm" Then Return others(f)
+                               Dim owner = f.GetType().GetField("owner", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
+                               Dim fd = GetType(FileDialog)
+                               CType(fd.GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(owner), ComboBox).Text = file
+                               CType(fd.GetField("openSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(owner), Button).PerformClick()
+                               Ui.DialogHandler = others
+                               Return True
+                           End Function
+    End Sub
+
+    ''' <summary>Answers Mono's open or save file dialog with the given file name (its button: Open or Save).</summary>
+    Public Function AnswerFileDialog(d As Form, fileName As String, button As String) As Boolean
+        Dim all = New List(Of Control)
+        Dim walk As Action(Of Control) = Sub(c)
+                                             all.Add(c)
+                                             For Each k As Control In c.Controls : walk(k) : Next
+                                         End Sub
+        walk(d)
+        Dim name = all.OfType(Of ComboBox)().FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+        Dim ok = all.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = button)
+        If name Is Nothing OrElse ok Is Nothing Then Return False
+        name.Text = fileName
+        ok.PerformClick()
+        Return True
+    End Function
+
     Private Sub Answer(sender As Object, e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If f.GetType().Name = "MessageBoxForm" Then
