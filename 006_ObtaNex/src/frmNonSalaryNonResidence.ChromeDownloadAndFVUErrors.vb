@@ -49,8 +49,8 @@ Partial Public Class frmNonSalaryNonResidence
             End If
         Next
         ' The query window runs from OldDate (one year before CurrentDate when no challan is
-        ' dated) to CurrentDate. Both strings are dd/MM/yyyy, so
-        ' Left 2 is the day, Mid(4, 2) the month and Right 4 the year.
+        ' dated) to CurrentDate. Both strings are dd/MM/yyyy, so Left 2 is the day, Mid(4, 2) the
+        ' month and Right 4 the year.
         strTimeforidfx = If(intstrActualDateCount = 1, CurrentDate.AddYears(-1), OldDate).ToString("dd/MM/yyyy")
         strForQuarter = CurrentDate.ToString("dd/MM/yyyy")
         autoForChrome.PerformsendKeysByName("TAN_NO", frmAssesseeIndex.txtTAN.Text)
